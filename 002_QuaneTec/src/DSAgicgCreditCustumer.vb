@@ -1,0 +1,2 @@
+Partial Class DSAgicgCreditCustumer
+End Class

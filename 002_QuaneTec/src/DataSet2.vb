@@ -1,0 +1,2 @@
+Partial Class DataSet2
+End Class

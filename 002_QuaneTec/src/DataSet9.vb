@@ -1,0 +1,4 @@
+Partial Class DataSet9
+
+
+End Class

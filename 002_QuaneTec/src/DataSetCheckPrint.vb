@@ -1,0 +1,2 @@
+Partial Class DataSetCheckPrint
+End Class

@@ -1,0 +1,5 @@
+Partial Class DataSetSalesReportTotal
+    Partial Class DTSaleaReportTotalDataTable
+    End Class
+
+End Class

@@ -1,0 +1,53 @@
+Partial Class Frm_PurchaseGalvazo
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents groupItemPNL As System.Windows.Forms.Panel
+    Friend WithEvents Num_DayCount As NumericUpDown
+    Private WithEvents txtNots As TextBox
+    Friend WithEvents lbl_SupName As Label
+    Friend WithEvents lbl_Notes As Label
+    Friend WithEvents cmbBranches As ComboBox
+    Friend WithEvents lbl_Branch As Label
+    Friend WithEvents mtxtTransDate As MaskedTextBox
+    Friend WithEvents dtp_DateDayCount As MaskedTextBox
+    Friend WithEvents lbl_Bouns As Label
+    Friend WithEvents txt_SalePrice As TextBox
+    Friend WithEvents txtBonus As TextBox
+    Friend WithEvents lbl_TaxValue As Label
+    Friend WithEvents lbl_Total11 As Label
+    Friend WithEvents lblTotal As Label
+    Friend WithEvents lbl_DiscPer As Label
+    Friend WithEvents txtDiscountPer As TextBox
+    Friend WithEvents lbl_TaxPerc As Label
+    Friend WithEvents cmbPayType As ComboBox
+    Friend WithEvents cmbTax As ComboBox
+    Friend WithEvents lblItemName As Label
+    Friend WithEvents lblNet As Label
+    Friend WithEvents mtxtExpiryDate As MaskedTextBox
+    Friend WithEvents lblTaxValue As Label
+    Friend WithEvents lbl_Discount As Label
+    Friend WithEvents lbl_DayName As Label
+    Friend WithEvents lblTAXTOTAL As Label
+    Friend WithEvents Btn_Seiral As Button
+    Friend WithEvents lbl_TaxTotal As Label
+    Friend WithEvents lbl_Day As Label
+    Friend WithEvents lblSubTotal As Label
+    Friend WithEvents txtTransNo As TextBox
+    Friend WithEvents lbl_Time As Label
+    Friend WithEvents lbl_SubTotal As Label
+    Friend WithEvents lbl_SN As Label
+    Friend WithEvents Panel8 As Panel
+    Friend WithEvents itemOfGroupPNL As Panel
+    Friend WithEvents btnDiscount As Button
+    Friend WithEvents lblSERVICETOTAL As Label
+    Friend WithEvents btnService As Button
+    Friend WithEvents lbl_ExpiryDate As Label
+    Friend WithEvents lbl_DiscValue As Label
+    Friend WithEvents txtDiscountValue As TextBox
+    Friend WithEvents Btn_UpdateItem As Button
+    Friend WithEvents txtQuantity As TextBox
+    Friend WithEvents txtCost As TextBox
+    Friend WithEvents Button2 As Button
+    Friend WithEvents lblChangeValue As Label
+    Friend WithEvents lblChange As Label
+End Class

@@ -1,0 +1,2 @@
+Class InvoiceDataAcces
+End Class

@@ -1,0 +1,52 @@
+Partial Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents معلوماتالموادToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents العروضToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents إنشاءالعرضToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents تفاصيلالعروضToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents lbl_GenDefen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lbl_CompanyInfo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents معلوماتالمستودعToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents معلوماتالنقاطToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents معلوماتالضرائبToolStripMenuItem As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tbUnitsDefinition As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents تعريفالأشخاصToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents تعريفالموظفينToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents تعريففئاتالموظفينToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents تعريفالموظفينToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents تعريفالموردينToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents تعريفالعملاءToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents تعريفالمجموعاتToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents المجموعاتالرئيسيةللموادToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents المجموعاتالفرعيةللموادToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents الدعمالفنيToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents تسجيلالنسخةToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents فئاتالعملاءToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents تعريفالعملاءToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents الإتصالبالوكيلToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents الاتصالبالوكيلToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents التدريبToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents التعريفاتالعامةToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents تعريفالأشخاصToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents تعريفالمجموعاتToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents الدعمالفنيToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents تعريفنسبالربحToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents الدعمالفنيToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents طباعةباركودالموادToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btn_Tranning As System.Windows.Forms.Button
+    Friend WithEvents مجموعاتتعملباللمسToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents إضافةموادلمجموعاتاللمسToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents معاملتحويلالموادToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EnterExpensesType As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EnterExpenses As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents الموادالراكدةToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents الموادالمربحةToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class

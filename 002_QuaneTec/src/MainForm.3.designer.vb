@@ -1,0 +1,56 @@
+Partial Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents صلاحيةالموادToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents كشفدوامالموظفينToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents موادمرشحةللعروضToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents جردالموادToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents كشفحركةمادةToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PurchMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents طلبشراءToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents فاتورةمشترياتToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents مردودمشترياتToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents مردودمبيعاتToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents عرضسعرToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents التقاريرToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents تعريفالموادToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem6 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem7 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ضبطموادالميزانToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents الموادToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents العروضToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents الذممToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents الشيكاتToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents المصاريفToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents الإعداداتToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents التقاريرToolStripMenuItem4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents الدعمالفنيToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents زيارةموقعناToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents تعريفالبنوكToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents تعريفالفروعToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents دفاترالشيكاتToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents إصدارشيكToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents استلامشيكToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents متابعةالشيكاتToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents التقاريرToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents تقاريرالشيكاتToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents تقاريرالمصاريفToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btn_Pucchase As System.Windows.Forms.Button
+    Friend WithEvents btn_SalesReport As System.Windows.Forms.Button
+    Friend WithEvents btn_Products As System.Windows.Forms.Button
+    Friend WithEvents ToolStripMenuItemمعلوماتالفروع As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents صلاحياتالمستخدمينToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents إعداداتنقاطالبيعToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents إعداداتالخدمةToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btn_SettingPrograme As System.Windows.Forms.Button
+    Friend WithEvents btn_UserInformation As System.Windows.Forms.Button
+    Friend WithEvents دوامالموظفينToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnInvoice As System.Windows.Forms.Button
+    Friend WithEvents الموادالملحقةToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents صورالاعفاءالضريبيToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,1565 @@
+Option Strict On
+Option Explicit On
+
+Imports System
+
+Namespace My.Resources
+
+    Partial Friend Module ArResources
+
+        Friend ReadOnly Property ByDateReturn() As String
+            Get
+                Return ResourceManager.GetString("ByDateReturn", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ByInvoice() As String
+            Get
+                Return ResourceManager.GetString("ByInvoice", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ByMaxTableGroup() As String
+            Get
+                Return ResourceManager.GetString("ByMaxTableGroup", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Bypass() As String
+            Get
+                Return ResourceManager.GetString("Bypass", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ByQty() As String
+            Get
+                Return ResourceManager.GetString("ByQty", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ByShift() As String
+            Get
+                Return ResourceManager.GetString("ByShift", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property c() As String
+            Get
+                Return ResourceManager.GetString("c", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CachPic() As String
+            Get
+                Return ResourceManager.GetString("CachPic", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Calc() As String
+            Get
+                Return ResourceManager.GetString("Calc", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CalcPriceProductOffer() As String
+            Get
+                Return ResourceManager.GetString("CalcPriceProductOffer", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CalcQty() As String
+            Get
+                Return ResourceManager.GetString("CalcQty", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Calculate() As String
+            Get
+                Return ResourceManager.GetString("Calculate", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CalculateDeliveryCostInSalesReport() As String
+            Get
+                Return ResourceManager.GetString("CalculateDeliveryCostInSalesReport", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CalculateDeliveryValueinSalesReport() As String
+            Get
+                Return ResourceManager.GetString("CalculateDeliveryValueinSalesReport", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CalculatePartOfAllItems() As String
+            Get
+                Return ResourceManager.GetString("CalculatePartOfAllItems", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CalFLevel() As String
+            Get
+                Return ResourceManager.GetString("CalFLevel", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CalForLevel() As String
+            Get
+                Return ResourceManager.GetString("CalForLevel", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CallCenter() As String
+            Get
+                Return ResourceManager.GetString("CallCenter", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CallculateDeliveryValueinSalesReport() As String
+            Get
+                Return ResourceManager.GetString("CallculateDeliveryValueinSalesReport", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Camera() As String
+            Get
+                Return ResourceManager.GetString("Camera", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Cancel() As String
+            Get
+                Return ResourceManager.GetString("Cancel", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Canceled() As String
+            Get
+                Return ResourceManager.GetString("Canceled", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CancelLog() As String
+            Get
+                Return ResourceManager.GetString("CancelLog", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property cancelSetting() As String
+            Get
+                Return ResourceManager.GetString("cancelSetting", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CapsLk() As String
+            Get
+                Return ResourceManager.GetString("CapsLk", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CaptnNameColor() As String
+            Get
+                Return ResourceManager.GetString("CaptnNameColor", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CarColor() As String
+            Get
+                Return ResourceManager.GetString("CarColor", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Card() As String
+            Get
+                Return ResourceManager.GetString("Card", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CarDate1() As String
+            Get
+                Return ResourceManager.GetString("CarDate1", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CardExpired() As String
+            Get
+                Return ResourceManager.GetString("CardExpired", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CardNo() As String
+            Get
+                Return ResourceManager.GetString("CardNo", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CardNoRenewed() As String
+            Get
+                Return ResourceManager.GetString("CardNoRenewed", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CardNotReNewd() As String
+            Get
+                Return ResourceManager.GetString("CardNotReNewd", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CardNumber() As String
+            Get
+                Return ResourceManager.GetString("CardNumber", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CarImage() As String
+            Get
+                Return ResourceManager.GetString("CarImage", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CarInformations() As String
+            Get
+                Return ResourceManager.GetString("CarInformations", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CarNo() As String
+            Get
+                Return ResourceManager.GetString("CarNo", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CarNote() As String
+            Get
+                Return ResourceManager.GetString("CarNote", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CarOdometer() As String
+            Get
+                Return ResourceManager.GetString("CarOdometer", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CarOdometerCar() As String
+            Get
+                Return ResourceManager.GetString("CarOdometerCar", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CarOdometerCar1() As String
+            Get
+                Return ResourceManager.GetString("CarOdometerCar1", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CarrencySymbol() As String
+            Get
+                Return ResourceManager.GetString("CarrencySymbol", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CarType() As String
+            Get
+                Return ResourceManager.GetString("CarType", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CarTypeCar() As String
+            Get
+                Return ResourceManager.GetString("CarTypeCar", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Cash() As String
+            Get
+                Return ResourceManager.GetString("Cash", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Cash1() As String
+            Get
+                Return ResourceManager.GetString("Cash1", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Casheir() As String
+            Get
+                Return ResourceManager.GetString("Casheir", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Casher() As String
+            Get
+                Return ResourceManager.GetString("Casher", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Casherir() As String
+            Get
+                Return ResourceManager.GetString("Casherir", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CashID() As String
+            Get
+                Return ResourceManager.GetString("CashID", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Cashier() As String
+            Get
+                Return ResourceManager.GetString("Cashier", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CashierName() As String
+            Get
+                Return ResourceManager.GetString("CashierName", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CashInBranches() As String
+            Get
+                Return ResourceManager.GetString("CashInBranches", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CashInSondooq() As String
+            Get
+                Return ResourceManager.GetString("CashInSondooq", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CashName() As String
+            Get
+                Return ResourceManager.GetString("CashName", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CashPay() As String
+            Get
+                Return ResourceManager.GetString("CashPay", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CashPoint() As String
+            Get
+                Return ResourceManager.GetString("CashPoint", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CashPre() As String
+            Get
+                Return ResourceManager.GetString("CashPre", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CashPrinter() As String
+            Get
+                Return ResourceManager.GetString("CashPrinter", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CashValue() As String
+            Get
+                Return ResourceManager.GetString("CashValue", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CatDiscount() As String
+            Get
+                Return ResourceManager.GetString("CatDiscount", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Categories() As String
+            Get
+                Return ResourceManager.GetString("Categories", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CatName() As String
+            Get
+                Return ResourceManager.GetString("CatName", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CatNo() As String
+            Get
+                Return ResourceManager.GetString("CatNo", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CatReturn() As String
+            Get
+                Return ResourceManager.GetString("CatReturn", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CatSales1() As String
+            Get
+                Return ResourceManager.GetString("CatSales1", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CatStatus() As String
+            Get
+                Return ResourceManager.GetString("CatStatus", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CatSubNo() As String
+            Get
+                Return ResourceManager.GetString("CatSubNo", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Change() As String
+            Get
+                Return ResourceManager.GetString("Change", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ChangeCallToCenter() As String
+            Get
+                Return ResourceManager.GetString("ChangeCallToCenter", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ChangeColor() As String
+            Get
+                Return ResourceManager.GetString("ChangeColor", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ChangeItemQty() As String
+            Get
+                Return ResourceManager.GetString("ChangeItemQty", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ChangeOrderDisplay() As String
+            Get
+                Return ResourceManager.GetString("ChangeOrderDisplay", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ChangePermitions() As String
+            Get
+                Return ResourceManager.GetString("ChangePermitions", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ChangePrice() As String
+            Get
+                Return ResourceManager.GetString("ChangePrice", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property changeQty() As String
+            Get
+                Return ResourceManager.GetString("changeQty", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ChangeSalePrice() As String
+            Get
+                Return ResourceManager.GetString("ChangeSalePrice", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ChangeSalePricePass() As String
+            Get
+                Return ResourceManager.GetString("ChangeSalePricePass", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ChangeTotal() As String
+            Get
+                Return ResourceManager.GetString("ChangeTotal", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ChangeVisa() As String
+            Get
+                Return ResourceManager.GetString("ChangeVisa", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Check() As String
+            Get
+                Return ResourceManager.GetString("Check", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CheckIn() As String
+            Get
+                Return ResourceManager.GetString("CheckIn", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property checkLinces() As String
+            Get
+                Return ResourceManager.GetString("checkLinces", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CheckNo() As String
+            Get
+                Return ResourceManager.GetString("CheckNo", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CheckOut() As String
+            Get
+                Return ResourceManager.GetString("CheckOut", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CheckPrint() As String
+            Get
+                Return ResourceManager.GetString("CheckPrint", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CheckSysDate() As String
+            Get
+                Return ResourceManager.GetString("CheckSysDate", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CheqDate() As String
+            Get
+                Return ResourceManager.GetString("CheqDate", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CheqStatus() As String
+            Get
+                Return ResourceManager.GetString("CheqStatus", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Cheque() As String
+            Get
+                Return ResourceManager.GetString("Cheque", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Cheque1() As String
+            Get
+                Return ResourceManager.GetString("Cheque1", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ChequeBook() As String
+            Get
+                Return ResourceManager.GetString("ChequeBook", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ChequeBookNo() As String
+            Get
+                Return ResourceManager.GetString("ChequeBookNo", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ChequeNo() As String
+            Get
+                Return ResourceManager.GetString("ChequeNo", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ChoosPrint() As String
+            Get
+                Return ResourceManager.GetString("ChoosPrint", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ChoseItems() As String
+            Get
+                Return ResourceManager.GetString("ChoseItems", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property City() As String
+            Get
+                Return ResourceManager.GetString("City", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Clear() As String
+            Get
+                Return ResourceManager.GetString("Clear", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Clear1() As String
+            Get
+                Return ResourceManager.GetString("Clear1", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Clearance() As String
+            Get
+                Return ResourceManager.GetString("Clearance", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ClearItems() As String
+            Get
+                Return ResourceManager.GetString("ClearItems", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ClientID() As String
+            Get
+                Return ResourceManager.GetString("ClientID", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Close() As String
+            Get
+                Return ResourceManager.GetString("Close", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CloseAccount() As String
+            Get
+                Return ResourceManager.GetString("CloseAccount", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CloseAuto() As String
+            Get
+                Return ResourceManager.GetString("CloseAuto", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CloseHidden() As String
+            Get
+                Return ResourceManager.GetString("CloseHidden", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CloseLightCode() As String
+            Get
+                Return ResourceManager.GetString("CloseLightCode", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CloseTableorOrder() As String
+            Get
+                Return ResourceManager.GetString("CloseTableorOrder", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CmbInvoiceTax() As String
+            Get
+                Return ResourceManager.GetString("CmbInvoiceTax", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Code() As String
+            Get
+                Return ResourceManager.GetString("Code", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Code1() As String
+            Get
+                Return ResourceManager.GetString("Code1", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property codeBarcode() As String
+            Get
+                Return ResourceManager.GetString("codeBarcode", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CodeCloseTable() As String
+            Get
+                Return ResourceManager.GetString("CodeCloseTable", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CodeOpenTable() As String
+            Get
+                Return ResourceManager.GetString("CodeOpenTable", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Col_Barcod() As String
+            Get
+                Return ResourceManager.GetString("Col_Barcod", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Col_ProdectName() As String
+            Get
+                Return ResourceManager.GetString("Col_ProdectName", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Column1() As String
+            Get
+                Return ResourceManager.GetString("Column1", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Column2() As String
+            Get
+                Return ResourceManager.GetString("Column2", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Column4() As String
+            Get
+                Return ResourceManager.GetString("Column4", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ComboQty() As String
+            Get
+                Return ResourceManager.GetString("ComboQty", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ComCategories() As String
+            Get
+                Return ResourceManager.GetString("ComCategories", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CommisionPer() As String
+            Get
+                Return ResourceManager.GetString("CommisionPer", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CommissionValue() As String
+            Get
+                Return ResourceManager.GetString("CommissionValue", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CompAdd() As String
+            Get
+                Return ResourceManager.GetString("CompAdd", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CompAName() As String
+            Get
+                Return ResourceManager.GetString("CompAName", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CompANameSA() As String
+            Get
+                Return ResourceManager.GetString("CompANameSA", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Company() As String
+            Get
+                Return ResourceManager.GetString("Company", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CompanyAcc() As String
+            Get
+                Return ResourceManager.GetString("CompanyAcc", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CompanyInfo() As String
+            Get
+                Return ResourceManager.GetString("CompanyInfo", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CompanyInfoSetting() As String
+            Get
+                Return ResourceManager.GetString("CompanyInfoSetting", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CompanyName() As String
+            Get
+                Return ResourceManager.GetString("CompanyName", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CompanyName1() As String
+            Get
+                Return ResourceManager.GetString("CompanyName1", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CompanyNo() As String
+            Get
+                Return ResourceManager.GetString("CompanyNo", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CompanyNote() As String
+            Get
+                Return ResourceManager.GetString("CompanyNote", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CompanyPercent() As String
+            Get
+                Return ResourceManager.GetString("CompanyPercent", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CompanyPhone() As String
+            Get
+                Return ResourceManager.GetString("CompanyPhone", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CompEName() As String
+            Get
+                Return ResourceManager.GetString("CompEName", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CompID() As String
+            Get
+                Return ResourceManager.GetString("CompID", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CompName() As String
+            Get
+                Return ResourceManager.GetString("CompName", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ComprehensiveReport() As String
+            Get
+                Return ResourceManager.GetString("ComprehensiveReport", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ComputerName() As String
+            Get
+                Return ResourceManager.GetString("ComputerName", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ComsinValue() As String
+            Get
+                Return ResourceManager.GetString("ComsinValue", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Cond() As String
+            Get
+                Return ResourceManager.GetString("Cond", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Condition() As String
+            Get
+                Return ResourceManager.GetString("Condition", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ConditionName() As String
+            Get
+                Return ResourceManager.GetString("ConditionName", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ConditionNo() As String
+            Get
+                Return ResourceManager.GetString("ConditionNo", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CondNo() As String
+            Get
+                Return ResourceManager.GetString("CondNo", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ContactEmail() As String
+            Get
+                Return ResourceManager.GetString("ContactEmail", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ContactMobile() As String
+            Get
+                Return ResourceManager.GetString("ContactMobile", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ContactSSN() As String
+            Get
+                Return ResourceManager.GetString("ContactSSN", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ContractDate() As String
+            Get
+                Return ResourceManager.GetString("ContractDate", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ContractGroup() As String
+            Get
+                Return ResourceManager.GetString("ContractGroup", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ContractValue() As String
+            Get
+                Return ResourceManager.GetString("ContractValue", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ConversionFactor() As String
+            Get
+                Return ResourceManager.GetString("ConversionFactor", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ConvQty() As String
+            Get
+                Return ResourceManager.GetString("ConvQty", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ConvUnitName() As String
+            Get
+                Return ResourceManager.GetString("ConvUnitName", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CookerReport() As String
+            Get
+                Return ResourceManager.GetString("CookerReport", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Copies() As String
+            Get
+                Return ResourceManager.GetString("Copies", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CopiesCount() As String
+            Get
+                Return ResourceManager.GetString("CopiesCount", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Copy() As String
+            Get
+                Return ResourceManager.GetString("Copy", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CopyActive() As String
+            Get
+                Return ResourceManager.GetString("CopyActive", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CopyRight() As String
+            Get
+                Return ResourceManager.GetString("CopyRight", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Cost() As String
+            Get
+                Return ResourceManager.GetString("Cost", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CostBalance() As String
+            Get
+                Return ResourceManager.GetString("CostBalance", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CostBarcode() As String
+            Get
+                Return ResourceManager.GetString("CostBarcode", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CostCalc() As String
+            Get
+                Return ResourceManager.GetString("CostCalc", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CostPrice() As String
+            Get
+                Return ResourceManager.GetString("CostPrice", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CostWithOutTax() As String
+            Get
+                Return ResourceManager.GetString("CostWithOutTax", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CountETB() As String
+            Get
+                Return ResourceManager.GetString("CountETB", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CountItemAllSales() As String
+            Get
+                Return ResourceManager.GetString("CountItemAllSales", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CountItemInv() As String
+            Get
+                Return ResourceManager.GetString("CountItemInv", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CountOfAddTable() As String
+            Get
+                Return ResourceManager.GetString("CountOfAddTable", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CountOfCopies() As String
+            Get
+                Return ResourceManager.GetString("CountOfCopies", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CountOpenCash() As String
+            Get
+                Return ResourceManager.GetString("CountOpenCash", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CountryName() As String
+            Get
+                Return ResourceManager.GetString("CountryName", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CptnHoldColor() As String
+            Get
+                Return ResourceManager.GetString("CptnHoldColor", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CptnNameHoldColor() As String
+            Get
+                Return ResourceManager.GetString("CptnNameHoldColor", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CreateDate() As String
+            Get
+                Return ResourceManager.GetString("CreateDate", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CreateDateCar() As String
+            Get
+                Return ResourceManager.GetString("CreateDateCar", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Credit() As String
+            Get
+                Return ResourceManager.GetString("Credit", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CreditAmount() As String
+            Get
+                Return ResourceManager.GetString("CreditAmount", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CreditCard() As String
+            Get
+                Return ResourceManager.GetString("CreditCard", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property creditCardP() As String
+            Get
+                Return ResourceManager.GetString("creditCardP", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CreditCust() As String
+            Get
+                Return ResourceManager.GetString("CreditCust", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CreditCustomer() As String
+            Get
+                Return ResourceManager.GetString("CreditCustomer", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CreditDays() As String
+            Get
+                Return ResourceManager.GetString("CreditDays", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CrediteAmount() As String
+            Get
+                Return ResourceManager.GetString("CrediteAmount", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CreditLimit() As String
+            Get
+                Return ResourceManager.GetString("CreditLimit", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CreditReport() As String
+            Get
+                Return ResourceManager.GetString("CreditReport", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CreditReportA4() As String
+            Get
+                Return ResourceManager.GetString("CreditReportA4", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CreditSup() As String
+            Get
+                Return ResourceManager.GetString("CreditSup", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CteditPoints() As String
+            Get
+                Return ResourceManager.GetString("CteditPoints", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CuntryBorn() As String
+            Get
+                Return ResourceManager.GetString("CuntryBorn", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CurancyPointCount() As String
+            Get
+                Return ResourceManager.GetString("CurancyPointCount", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CurencyNo() As String
+            Get
+                Return ResourceManager.GetString("CurencyNo", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Curr() As String
+            Get
+                Return ResourceManager.GetString("Curr", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CurrancyNo() As String
+            Get
+                Return ResourceManager.GetString("CurrancyNo", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CurrancySetting() As String
+            Get
+                Return ResourceManager.GetString("CurrancySetting", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CurrCollectEnName() As String
+            Get
+                Return ResourceManager.GetString("CurrCollectEnName", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Currency() As String
+            Get
+                Return ResourceManager.GetString("Currency", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Currency1() As String
+            Get
+                Return ResourceManager.GetString("Currency1", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CurrencyCategory() As String
+            Get
+                Return ResourceManager.GetString("CurrencyCategory", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CurrencyCode() As String
+            Get
+                Return ResourceManager.GetString("CurrencyCode", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CurrencyLocal() As String
+            Get
+                Return ResourceManager.GetString("CurrencyLocal", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CurrencyName() As String
+            Get
+                Return ResourceManager.GetString("CurrencyName", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CurrencyValue() As String
+            Get
+                Return ResourceManager.GetString("CurrencyValue", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CurrEnName() As String
+            Get
+                Return ResourceManager.GetString("CurrEnName", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Current_Qnty() As String
+            Get
+                Return ResourceManager.GetString("Current_Qnty", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CurrentCount() As String
+            Get
+                Return ResourceManager.GetString("CurrentCount", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CurrentCounter() As String
+            Get
+                Return ResourceManager.GetString("CurrentCounter", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CurrentOdometer() As String
+            Get
+                Return ResourceManager.GetString("CurrentOdometer", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CurrentQnty() As String
+            Get
+                Return ResourceManager.GetString("CurrentQnty", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CurrentQntyItem() As String
+            Get
+                Return ResourceManager.GetString("CurrentQntyItem", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CurrentQty() As String
+            Get
+                Return ResourceManager.GetString("CurrentQty", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CurrentValue() As String
+            Get
+                Return ResourceManager.GetString("CurrentValue", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CurrentValue1() As String
+            Get
+                Return ResourceManager.GetString("CurrentValue1", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CurReturn1() As String
+            Get
+                Return ResourceManager.GetString("CurReturn1", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CurReturn2() As String
+            Get
+                Return ResourceManager.GetString("CurReturn2", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CurrPortEnName() As String
+            Get
+                Return ResourceManager.GetString("CurrPortEnName", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CusLang() As String
+            Get
+                Return ResourceManager.GetString("CusLang", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CusPrinter() As String
+            Get
+                Return ResourceManager.GetString("CusPrinter", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CusReports() As String
+            Get
+                Return ResourceManager.GetString("CusReports", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Cust() As String
+            Get
+                Return ResourceManager.GetString("Cust", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CustAddress() As String
+            Get
+                Return ResourceManager.GetString("CustAddress", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CustCard() As String
+            Get
+                Return ResourceManager.GetString("CustCard", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CustCards() As String
+            Get
+                Return ResourceManager.GetString("CustCards", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CustCarNo() As String
+            Get
+                Return ResourceManager.GetString("CustCarNo", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CustCase() As String
+            Get
+                Return ResourceManager.GetString("CustCase", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CustClientIdentifier() As String
+            Get
+                Return ResourceManager.GetString("CustClientIdentifier", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CustCompNationalNo() As String
+            Get
+                Return ResourceManager.GetString("CustCompNationalNo", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CustCreditLimit() As String
+            Get
+                Return ResourceManager.GetString("CustCreditLimit", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CustDefine() As String
+            Get
+                Return ResourceManager.GetString("CustDefine", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CustDiscountPer() As String
+            Get
+                Return ResourceManager.GetString("CustDiscountPer", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CustEmail() As String
+            Get
+                Return ResourceManager.GetString("CustEmail", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CustFax() As String
+            Get
+                Return ResourceManager.GetString("CustFax", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CustGift() As String
+            Get
+                Return ResourceManager.GetString("CustGift", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CustGivePoint() As String
+            Get
+                Return ResourceManager.GetString("CustGivePoint", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CustGroup() As String
+            Get
+                Return ResourceManager.GetString("CustGroup", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CustGroupPre() As String
+            Get
+                Return ResourceManager.GetString("CustGroupPre", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CustID() As String
+            Get
+                Return ResourceManager.GetString("CustID", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CustLastName() As String
+            Get
+                Return ResourceManager.GetString("CustLastName", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CustMantinance() As String
+            Get
+                Return ResourceManager.GetString("CustMantinance", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CustName() As String
+            Get
+                Return ResourceManager.GetString("CustName", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CustName1() As String
+            Get
+                Return ResourceManager.GetString("CustName1", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CustNo() As String
+            Get
+                Return ResourceManager.GetString("CustNo", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CustNote() As String
+            Get
+                Return ResourceManager.GetString("CustNote", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Customer() As String
+            Get
+                Return ResourceManager.GetString("Customer", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CustomerChoose() As String
+            Get
+                Return ResourceManager.GetString("CustomerChoose", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CustomerFontSize() As String
+            Get
+                Return ResourceManager.GetString("CustomerFontSize", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CustomerGroup() As String
+            Get
+                Return ResourceManager.GetString("CustomerGroup", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CustomerName() As String
+            Get
+                Return ResourceManager.GetString("CustomerName", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CustomerNew() As String
+            Get
+                Return ResourceManager.GetString("CustomerNew", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CustomerPercent() As String
+            Get
+                Return ResourceManager.GetString("CustomerPercent", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property customerSales() As String
+            Get
+                Return ResourceManager.GetString("customerSales", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Customized() As String
+            Get
+                Return ResourceManager.GetString("Customized", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Customsfees() As String
+            Get
+                Return ResourceManager.GetString("Customsfees", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CustPaymentType() As String
+            Get
+                Return ResourceManager.GetString("CustPaymentType", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CustPhone() As String
+            Get
+                Return ResourceManager.GetString("CustPhone", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CustPhone2() As String
+            Get
+                Return ResourceManager.GetString("CustPhone2", resourceCulture)
+            End Get
+        End Property
+
+    End Module
+End Namespace

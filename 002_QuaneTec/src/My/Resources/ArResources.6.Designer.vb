@@ -1,0 +1,1493 @@
+Namespace My.Resources
+
+    Partial Friend Module ArResources
+
+        Friend ReadOnly Property PriceBeforeTax() As String
+            Get
+                Return ResourceManager.GetString("PriceBeforeTax", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PriceBigUnit() As String
+            Get
+                Return ResourceManager.GetString("PriceBigUnit", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PriceChecker() As String
+            Get
+                Return ResourceManager.GetString("PriceChecker", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PriceD() As String
+            Get
+                Return ResourceManager.GetString("PriceD", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PriceOffer() As String
+            Get
+                Return ResourceManager.GetString("PriceOffer", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PriceOffer1() As String
+            Get
+                Return ResourceManager.GetString("PriceOffer1", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PriceOfSaleUnit() As String
+            Get
+                Return ResourceManager.GetString("PriceOfSaleUnit", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PriceOnGift() As String
+            Get
+                Return ResourceManager.GetString("PriceOnGift", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PriceOrderType() As String
+            Get
+                Return ResourceManager.GetString("PriceOrderType", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PriceProductOffer() As String
+            Get
+                Return ResourceManager.GetString("PriceProductOffer", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PriceSale() As String
+            Get
+                Return ResourceManager.GetString("PriceSale", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PriceSale1() As String
+            Get
+                Return ResourceManager.GetString("PriceSale1", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PriceSale2() As String
+            Get
+                Return ResourceManager.GetString("PriceSale2", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PriceSaleJomla() As String
+            Get
+                Return ResourceManager.GetString("PriceSaleJomla", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PriceSize() As String
+            Get
+                Return ResourceManager.GetString("PriceSize", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PriceType() As String
+            Get
+                Return ResourceManager.GetString("PriceType", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PriceWhole() As String
+            Get
+                Return ResourceManager.GetString("PriceWhole", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PrimaryUrl() As String
+            Get
+                Return ResourceManager.GetString("PrimaryUrl", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Print() As String
+            Get
+                Return ResourceManager.GetString("Print", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property print4f6() As String
+            Get
+                Return ResourceManager.GetString("print4f6", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PrintA4() As String
+            Get
+                Return ResourceManager.GetString("PrintA4", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PrintAll() As String
+            Get
+                Return ResourceManager.GetString("PrintAll", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PrintAllInv() As String
+            Get
+                Return ResourceManager.GetString("PrintAllInv", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PrintAllItemsByQtyAvalabil() As String
+            Get
+                Return ResourceManager.GetString("PrintAllItemsByQtyAvalabil", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PrintAndSave() As String
+            Get
+                Return ResourceManager.GetString("PrintAndSave", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PrintBarcode() As String
+            Get
+                Return ResourceManager.GetString("PrintBarcode", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PrintBarcode2() As String
+            Get
+                Return ResourceManager.GetString("PrintBarcode2", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PrintBarcodePrinter() As String
+            Get
+                Return ResourceManager.GetString("PrintBarcodePrinter", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PrintBarcodeQty() As String
+            Get
+                Return ResourceManager.GetString("PrintBarcodeQty", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PrintBarcodeQtyGenerate() As String
+            Get
+                Return ResourceManager.GetString("PrintBarcodeQtyGenerate", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PrintByCat() As String
+            Get
+                Return ResourceManager.GetString("PrintByCat", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PrintCheckOnSave() As String
+            Get
+                Return ResourceManager.GetString("PrintCheckOnSave", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PrintCloseCash() As String
+            Get
+                Return ResourceManager.GetString("PrintCloseCash", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PrintCode() As String
+            Get
+                Return ResourceManager.GetString("PrintCode", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PrintCompany() As String
+            Get
+                Return ResourceManager.GetString("PrintCompany", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PrintCopyLanguage() As String
+            Get
+                Return ResourceManager.GetString("PrintCopyLanguage", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PrintCount() As String
+            Get
+                Return ResourceManager.GetString("PrintCount", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PrintDelivery() As String
+            Get
+                Return ResourceManager.GetString("PrintDelivery", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PrintEmp() As String
+            Get
+                Return ResourceManager.GetString("PrintEmp", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Printer() As String
+            Get
+                Return ResourceManager.GetString("Printer", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PrinterCheckName() As String
+            Get
+                Return ResourceManager.GetString("PrinterCheckName", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PrinterLabel() As String
+            Get
+                Return ResourceManager.GetString("PrinterLabel", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Printershelf() As String
+            Get
+                Return ResourceManager.GetString("Printershelf", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PrinterType() As String
+            Get
+                Return ResourceManager.GetString("PrinterType", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PrintFirstCloseCashReport() As String
+            Get
+                Return ResourceManager.GetString("PrintFirstCloseCashReport", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PrintGiftVoucher() As String
+            Get
+                Return ResourceManager.GetString("PrintGiftVoucher", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PrintingShelf() As String
+            Get
+                Return ResourceManager.GetString("PrintingShelf", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PrintInv() As String
+            Get
+                Return ResourceManager.GetString("PrintInv", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PrintInvoice() As String
+            Get
+                Return ResourceManager.GetString("PrintInvoice", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PrintInvoiceCh() As String
+            Get
+                Return ResourceManager.GetString("PrintInvoiceCh", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PrintInvoicenow() As String
+            Get
+                Return ResourceManager.GetString("PrintInvoicenow", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PrintInvoiceuppervalue() As String
+            Get
+                Return ResourceManager.GetString("PrintInvoiceuppervalue", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PrintKitchenOrder() As String
+            Get
+                Return ResourceManager.GetString("PrintKitchenOrder", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PrintLabel() As String
+            Get
+                Return ResourceManager.GetString("PrintLabel", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PrintLastInvoice() As String
+            Get
+                Return ResourceManager.GetString("PrintLastInvoice", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PrintNote() As String
+            Get
+                Return ResourceManager.GetString("PrintNote", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PrintOnA4() As String
+            Get
+                Return ResourceManager.GetString("PrintOnA4", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PrintOnSave() As String
+            Get
+                Return ResourceManager.GetString("PrintOnSave", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PrintOrder() As String
+            Get
+                Return ResourceManager.GetString("PrintOrder", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PrintPhoneNo() As String
+            Get
+                Return ResourceManager.GetString("PrintPhoneNo", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PrintProfoma() As String
+            Get
+                Return ResourceManager.GetString("PrintProfoma", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PrintProforma() As String
+            Get
+                Return ResourceManager.GetString("PrintProforma", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PrintReceiptVoucher() As String
+            Get
+                Return ResourceManager.GetString("PrintReceiptVoucher", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PrintReport() As String
+            Get
+                Return ResourceManager.GetString("PrintReport", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PrintReportForAll() As String
+            Get
+                Return ResourceManager.GetString("PrintReportForAll", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PrintReportIntegration() As String
+            Get
+                Return ResourceManager.GetString("PrintReportIntegration", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PrintReturn() As String
+            Get
+                Return ResourceManager.GetString("PrintReturn", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PrintRptSales() As String
+            Get
+                Return ResourceManager.GetString("PrintRptSales", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PrintSave() As String
+            Get
+                Return ResourceManager.GetString("PrintSave", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PrintScheduleEmp() As String
+            Get
+                Return ResourceManager.GetString("PrintScheduleEmp", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PrintSelectedInvoice() As String
+            Get
+                Return ResourceManager.GetString("PrintSelectedInvoice", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PrintSelectedInvoice1() As String
+            Get
+                Return ResourceManager.GetString("PrintSelectedInvoice1", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PrintshelfMood() As String
+            Get
+                Return ResourceManager.GetString("PrintshelfMood", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PrintShilfTag() As String
+            Get
+                Return ResourceManager.GetString("PrintShilfTag", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PrintToDay() As String
+            Get
+                Return ResourceManager.GetString("PrintToDay", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PrintTotalSalesReport() As String
+            Get
+                Return ResourceManager.GetString("PrintTotalSalesReport", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Printwait() As String
+            Get
+                Return ResourceManager.GetString("Printwait", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PrintWaitwithclose() As String
+            Get
+                Return ResourceManager.GetString("PrintWaitwithclose", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ProcessDebit() As String
+            Get
+                Return ResourceManager.GetString("ProcessDebit", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Processing() As String
+            Get
+                Return ResourceManager.GetString("Processing", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ProcessNarsh() As String
+            Get
+                Return ResourceManager.GetString("ProcessNarsh", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ProdactAlternative() As String
+            Get
+                Return ResourceManager.GetString("ProdactAlternative", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ProdectName() As String
+            Get
+                Return ResourceManager.GetString("ProdectName", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Product() As String
+            Get
+                Return ResourceManager.GetString("Product", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ProductDesc() As String
+            Get
+                Return ResourceManager.GetString("ProductDesc", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ProductName() As String
+            Get
+                Return ResourceManager.GetString("ProductName", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ProductNameCar() As String
+            Get
+                Return ResourceManager.GetString("ProductNameCar", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ProductOnGift() As String
+            Get
+                Return ResourceManager.GetString("ProductOnGift", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ProductPrice() As String
+            Get
+                Return ResourceManager.GetString("ProductPrice", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property productPriceinSales() As String
+            Get
+                Return ResourceManager.GetString("productPriceinSales", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ProductPriceOffer() As String
+            Get
+                Return ResourceManager.GetString("ProductPriceOffer", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Products() As String
+            Get
+                Return ResourceManager.GetString("Products", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Profit() As String
+            Get
+                Return ResourceManager.GetString("Profit", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Profit1() As String
+            Get
+                Return ResourceManager.GetString("Profit1", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ProgramScreens() As String
+            Get
+                Return ResourceManager.GetString("ProgramScreens", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ProgramSettings() As String
+            Get
+                Return ResourceManager.GetString("ProgramSettings", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ProItemsCount() As String
+            Get
+                Return ResourceManager.GetString("ProItemsCount", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Proviance() As String
+            Get
+                Return ResourceManager.GetString("Proviance", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PtoductsDesc() As String
+            Get
+                Return ResourceManager.GetString("PtoductsDesc", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Pucchase() As String
+            Get
+                Return ResourceManager.GetString("Pucchase", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Purchase() As String
+            Get
+                Return ResourceManager.GetString("Purchase", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Purchase_No() As String
+            Get
+                Return ResourceManager.GetString("Purchase_No", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PurchaseNew() As String
+            Get
+                Return ResourceManager.GetString("PurchaseNew", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PurchaseNo() As String
+            Get
+                Return ResourceManager.GetString("PurchaseNo", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PurchaseReportMaker() As String
+            Get
+                Return ResourceManager.GetString("PurchaseReportMaker", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PurchasesAccount() As String
+            Get
+                Return ResourceManager.GetString("PurchasesAccount", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PurchasesDate() As String
+            Get
+                Return ResourceManager.GetString("PurchasesDate", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PurchasesStore() As String
+            Get
+                Return ResourceManager.GetString("PurchasesStore", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PurchaseType() As String
+            Get
+                Return ResourceManager.GetString("PurchaseType", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PurchaseType1() As String
+            Get
+                Return ResourceManager.GetString("PurchaseType1", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PurchInv() As String
+            Get
+                Return ResourceManager.GetString("PurchInv", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PurchNo() As String
+            Get
+                Return ResourceManager.GetString("PurchNo", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PurchTrans() As String
+            Get
+                Return ResourceManager.GetString("PurchTrans", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PurDate() As String
+            Get
+                Return ResourceManager.GetString("PurDate", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PWAddNewItem() As String
+            Get
+                Return ResourceManager.GetString("PWAddNewItem", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PWDAnyDesk() As String
+            Get
+                Return ResourceManager.GetString("PWDAnyDesk", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PWDBtnSplit() As String
+            Get
+                Return ResourceManager.GetString("PWDBtnSplit", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PwdChangeQty() As String
+            Get
+                Return ResourceManager.GetString("PwdChangeQty", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Q1() As String
+            Get
+                Return ResourceManager.GetString("Q1", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Qty() As String
+            Get
+                Return ResourceManager.GetString("Qty", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Qty1() As String
+            Get
+                Return ResourceManager.GetString("Qty1", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Qty3() As String
+            Get
+                Return ResourceManager.GetString("Qty3", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property QtyAvailable() As String
+            Get
+                Return ResourceManager.GetString("QtyAvailable", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property QtyInHold() As String
+            Get
+                Return ResourceManager.GetString("QtyInHold", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property QtyJomla() As String
+            Get
+                Return ResourceManager.GetString("QtyJomla", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property QtyJomla2() As String
+            Get
+                Return ResourceManager.GetString("QtyJomla2", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property QtyLessThanZero() As String
+            Get
+                Return ResourceManager.GetString("QtyLessThanZero", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property QtyPrint() As String
+            Get
+                Return ResourceManager.GetString("QtyPrint", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property QtyRem() As String
+            Get
+                Return ResourceManager.GetString("QtyRem", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property QtySold() As String
+            Get
+                Return ResourceManager.GetString("QtySold", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property QtyStore() As String
+            Get
+                Return ResourceManager.GetString("QtyStore", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property QtyWS() As String
+            Get
+                Return ResourceManager.GetString("QtyWS", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Quantity() As String
+            Get
+                Return ResourceManager.GetString("Quantity", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Quarter() As String
+            Get
+                Return ResourceManager.GetString("Quarter", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property QuickSearch() As String
+            Get
+                Return ResourceManager.GetString("QuickSearch", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property r() As String
+            Get
+                Return ResourceManager.GetString("r", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RceiptV() As String
+            Get
+                Return ResourceManager.GetString("RceiptV", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RCodeCloseTable() As String
+            Get
+                Return ResourceManager.GetString("RCodeCloseTable", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RCodeOpenTable() As String
+            Get
+                Return ResourceManager.GetString("RCodeOpenTable", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Reader() As String
+            Get
+                Return ResourceManager.GetString("Reader", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ReaptCardReader() As String
+            Get
+                Return ResourceManager.GetString("ReaptCardReader", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ReceiptDate() As String
+            Get
+                Return ResourceManager.GetString("ReceiptDate", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ReceiptVouchaers() As String
+            Get
+                Return ResourceManager.GetString("ReceiptVouchaers", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ReceiptVoucher() As String
+            Get
+                Return ResourceManager.GetString("ReceiptVoucher", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ReceiptVoucherVal() As String
+            Get
+                Return ResourceManager.GetString("ReceiptVoucherVal", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ReceivablesSales() As String
+            Get
+                Return ResourceManager.GetString("ReceivablesSales", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ReceivablesSales1() As String
+            Get
+                Return ResourceManager.GetString("ReceivablesSales1", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ReceivablesSaless() As String
+            Get
+                Return ResourceManager.GetString("ReceivablesSaless", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ReceivedPart() As String
+            Get
+                Return ResourceManager.GetString("ReceivedPart", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RecepitCash() As String
+            Get
+                Return ResourceManager.GetString("RecepitCash", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ReceptNotCash() As String
+            Get
+                Return ResourceManager.GetString("ReceptNotCash", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RecieptDate() As String
+            Get
+                Return ResourceManager.GetString("RecieptDate", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RecieptNo() As String
+            Get
+                Return ResourceManager.GetString("RecieptNo", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RecieptsCash() As String
+            Get
+                Return ResourceManager.GetString("RecieptsCash", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RecieptUserId() As String
+            Get
+                Return ResourceManager.GetString("RecieptUserId", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RecieptV() As String
+            Get
+                Return ResourceManager.GetString("RecieptV", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RecievedFrom() As String
+            Get
+                Return ResourceManager.GetString("RecievedFrom", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RecommendedSetting() As String
+            Get
+                Return ResourceManager.GetString("RecommendedSetting", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Refresh() As String
+            Get
+                Return ResourceManager.GetString("Refresh", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RefreshList() As String
+            Get
+                Return ResourceManager.GetString("RefreshList", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Refrsh() As String
+            Get
+                Return ResourceManager.GetString("Refrsh", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RegDate() As String
+            Get
+                Return ResourceManager.GetString("RegDate", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Region() As String
+            Get
+                Return ResourceManager.GetString("Region", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RegionDelivery() As String
+            Get
+                Return ResourceManager.GetString("RegionDelivery", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RegionLanguage() As String
+            Get
+                Return ResourceManager.GetString("RegionLanguage", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RegionsIsActive() As String
+            Get
+                Return ResourceManager.GetString("RegionsIsActive", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RegTaxDate() As String
+            Get
+                Return ResourceManager.GetString("RegTaxDate", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RelatedItem() As String
+            Get
+                Return ResourceManager.GetString("RelatedItem", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RelatedItems() As String
+            Get
+                Return ResourceManager.GetString("RelatedItems", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RelatedMaterialOfProduct() As String
+            Get
+                Return ResourceManager.GetString("RelatedMaterialOfProduct", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RelatedNote() As String
+            Get
+                Return ResourceManager.GetString("RelatedNote", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Remaining() As String
+            Get
+                Return ResourceManager.GetString("Remaining", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RemindMe() As String
+            Get
+                Return ResourceManager.GetString("RemindMe", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RemittanceCode() As String
+            Get
+                Return ResourceManager.GetString("RemittanceCode", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RemLevel() As String
+            Get
+                Return ResourceManager.GetString("RemLevel", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RemoveRows() As String
+            Get
+                Return ResourceManager.GetString("RemoveRows", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RenewCustCard() As String
+            Get
+                Return ResourceManager.GetString("RenewCustCard", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Rent() As String
+            Get
+                Return ResourceManager.GetString("Rent", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RepCategory() As String
+            Get
+                Return ResourceManager.GetString("RepCategory", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RepCommitionPer() As String
+            Get
+                Return ResourceManager.GetString("RepCommitionPer", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RepCommitionValue() As String
+            Get
+                Return ResourceManager.GetString("RepCommitionValue", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RepFromDate() As String
+            Get
+                Return ResourceManager.GetString("RepFromDate", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RepFromHour() As String
+            Get
+                Return ResourceManager.GetString("RepFromHour", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RepItem() As String
+            Get
+                Return ResourceManager.GetString("RepItem", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property replaceOldProducts() As String
+            Get
+                Return ResourceManager.GetString("replaceOldProducts", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ReplaceP1P2() As String
+            Get
+                Return ResourceManager.GetString("ReplaceP1P2", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ReplaceProducts() As String
+            Get
+                Return ResourceManager.GetString("ReplaceProducts", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RepOrderType() As String
+            Get
+                Return ResourceManager.GetString("RepOrderType", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ReportsLanguage() As String
+            Get
+                Return ResourceManager.GetString("ReportsLanguage", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ReportsType() As String
+            Get
+                Return ResourceManager.GetString("ReportsType", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RepPrintAllSuppliers() As String
+            Get
+                Return ResourceManager.GetString("RepPrintAllSuppliers", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RePrint() As String
+            Get
+                Return ResourceManager.GetString("RePrint", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RePrintDays() As String
+            Get
+                Return ResourceManager.GetString("RePrintDays", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RePrintInv() As String
+            Get
+                Return ResourceManager.GetString("RePrintInv", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RepSerialNo() As String
+            Get
+                Return ResourceManager.GetString("RepSerialNo", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RepSupplierName() As String
+            Get
+                Return ResourceManager.GetString("RepSupplierName", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RepToDate() As String
+            Get
+                Return ResourceManager.GetString("RepToDate", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RepToHour() As String
+            Get
+                Return ResourceManager.GetString("RepToHour", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RepTotalInv() As String
+            Get
+                Return ResourceManager.GetString("RepTotalInv", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RepTotalSales() As String
+            Get
+                Return ResourceManager.GetString("RepTotalSales", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RequestID() As String
+            Get
+                Return ResourceManager.GetString("RequestID", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RequestReport() As String
+            Get
+                Return ResourceManager.GetString("RequestReport", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RequireCVV2() As String
+            Get
+                Return ResourceManager.GetString("RequireCVV2", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RequireCVVNarsh() As String
+            Get
+                Return ResourceManager.GetString("RequireCVVNarsh", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Required() As String
+            Get
+                Return ResourceManager.GetString("Required", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ResivedDone() As String
+            Get
+                Return ResourceManager.GetString("ResivedDone", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ResponsiblePoint() As String
+            Get
+                Return ResourceManager.GetString("ResponsiblePoint", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property restore() As String
+            Get
+                Return ResourceManager.GetString("restore", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Resturant() As String
+            Get
+                Return ResourceManager.GetString("Resturant", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RetInv() As String
+            Get
+                Return ResourceManager.GetString("RetInv", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RetInvoiceNumber() As String
+            Get
+                Return ResourceManager.GetString("RetInvoiceNumber", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Retry() As String
+            Get
+                Return ResourceManager.GetString("Retry", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RetS() As String
+            Get
+                Return ResourceManager.GetString("RetS", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RetSellDate() As String
+            Get
+                Return ResourceManager.GetString("RetSellDate", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RetSellTime() As String
+            Get
+                Return ResourceManager.GetString("RetSellTime", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RetTotal() As String
+            Get
+                Return ResourceManager.GetString("RetTotal", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ReturnCash() As String
+            Get
+                Return ResourceManager.GetString("ReturnCash", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ReturnDate() As String
+            Get
+                Return ResourceManager.GetString("ReturnDate", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ReturnDelivary() As String
+            Get
+                Return ResourceManager.GetString("ReturnDelivary", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ReturnFromDate() As String
+            Get
+                Return ResourceManager.GetString("ReturnFromDate", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ReturnFromInvoice() As String
+            Get
+                Return ResourceManager.GetString("ReturnFromInvoice", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ReturnInLocalMoney() As String
+            Get
+                Return ResourceManager.GetString("ReturnInLocalMoney", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ReturnInv() As String
+            Get
+                Return ResourceManager.GetString("ReturnInv", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ReturnInvoiceByCasheir() As String
+            Get
+                Return ResourceManager.GetString("ReturnInvoiceByCasheir", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ReturnInvTax() As String
+            Get
+                Return ResourceManager.GetString("ReturnInvTax", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ReturnItems() As String
+            Get
+                Return ResourceManager.GetString("ReturnItems", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ReturnNo() As String
+            Get
+                Return ResourceManager.GetString("ReturnNo", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ReturnPoints() As String
+            Get
+                Return ResourceManager.GetString("ReturnPoints", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ReturnProduct() As String
+            Get
+                Return ResourceManager.GetString("ReturnProduct", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ReturnPurchasesAccount() As String
+            Get
+                Return ResourceManager.GetString("ReturnPurchasesAccount", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Returns() As String
+            Get
+                Return ResourceManager.GetString("Returns", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ReturnSalesAccount() As String
+            Get
+                Return ResourceManager.GetString("ReturnSalesAccount", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ReturnsProduct() As String
+            Get
+                Return ResourceManager.GetString("ReturnsProduct", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ReturnsPurchaseNew() As String
+            Get
+                Return ResourceManager.GetString("ReturnsPurchaseNew", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ReturnTaxTransfer() As String
+            Get
+                Return ResourceManager.GetString("ReturnTaxTransfer", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ReturnTime() As String
+            Get
+                Return ResourceManager.GetString("ReturnTime", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ReturnValidity() As String
+            Get
+                Return ResourceManager.GetString("ReturnValidity", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ReturnValue() As String
+            Get
+                Return ResourceManager.GetString("ReturnValue", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ReUserPass() As String
+            Get
+                Return ResourceManager.GetString("ReUserPass", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ReviewCostsBySup() As String
+            Get
+                Return ResourceManager.GetString("ReviewCostsBySup", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RImagePath() As String
+            Get
+                Return ResourceManager.GetString("RImagePath", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RIsConnectedToPort() As String
+            Get
+                Return ResourceManager.GetString("RIsConnectedToPort", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RIsPerHour() As String
+            Get
+                Return ResourceManager.GetString("RIsPerHour", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Rm() As String
+            Get
+                Return ResourceManager.GetString("Rm", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RName() As String
+            Get
+                Return ResourceManager.GetString("RName", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RoomID() As String
+            Get
+                Return ResourceManager.GetString("RoomID", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RoutingID() As String
+            Get
+                Return ResourceManager.GetString("RoutingID", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RptEtlafAndParts() As String
+            Get
+                Return ResourceManager.GetString("RptEtlafAndParts", resourceCulture)
+            End Get
+        End Property
+    End Module
+End Namespace

@@ -1,0 +1,1590 @@
+Namespace My.Resources
+
+    Friend Partial Module EnResources
+
+        Friend ReadOnly Property MainCatogries() As String
+            Get
+                Return ResourceManager.GetString("MainCatogries", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property MainGroup() As String
+            Get
+                Return ResourceManager.GetString("MainGroup", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property MainInfo() As String
+            Get
+                Return ResourceManager.GetString("MainInfo", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property MainNo() As String
+            Get
+                Return ResourceManager.GetString("MainNo", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Maintenance() As String
+            Get
+                Return ResourceManager.GetString("Maintenance", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property MantinanceDate() As String
+            Get
+                Return ResourceManager.GetString("MantinanceDate", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Manual() As String
+            Get
+                Return ResourceManager.GetString("Manual", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Manufacturing() As String
+            Get
+                Return ResourceManager.GetString("Manufacturing", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ManufacturingQty() As String
+            Get
+                Return ResourceManager.GetString("ManufacturingQty", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ManuFacturingYear() As String
+            Get
+                Return ResourceManager.GetString("ManuFacturingYear", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property MasterBank() As String
+            Get
+                Return ResourceManager.GetString("MasterBank", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property MasterCard() As String
+            Get
+                Return ResourceManager.GetString("MasterCard", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property MasterNo() As String
+            Get
+                Return ResourceManager.GetString("MasterNo", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property MasterWSType() As String
+            Get
+                Return ResourceManager.GetString("MasterWSType", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property material() As String
+            Get
+                Return ResourceManager.GetString("material", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property MaxDiscountPer() As String
+            Get
+                Return ResourceManager.GetString("MaxDiscountPer", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property MaxExpValue() As String
+            Get
+                Return ResourceManager.GetString("MaxExpValue", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Maximum() As String
+            Get
+                Return ResourceManager.GetString("Maximum", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property MaxQty() As String
+            Get
+                Return ResourceManager.GetString("MaxQty", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property MBack() As String
+            Get
+                Return ResourceManager.GetString("MBack", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property MealsCashier() As String
+            Get
+                Return ResourceManager.GetString("MealsCashier", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property MealsDesc() As String
+            Get
+                Return ResourceManager.GetString("MealsDesc", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property MealsEmp() As String
+            Get
+                Return ResourceManager.GetString("MealsEmp", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property MealsMasterNo() As String
+            Get
+                Return ResourceManager.GetString("MealsMasterNo", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property MealsQty() As String
+            Get
+                Return ResourceManager.GetString("MealsQty", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property MealsRegDate() As String
+            Get
+                Return ResourceManager.GetString("MealsRegDate", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property MealsTime() As String
+            Get
+                Return ResourceManager.GetString("MealsTime", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property MerchantNumber() As String
+            Get
+                Return ResourceManager.GetString("MerchantNumber", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Message() As String
+            Get
+                Return ResourceManager.GetString("Message", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property MessageOnExit() As String
+            Get
+                Return ResourceManager.GetString("MessageOnExit", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Messages() As String
+            Get
+                Return ResourceManager.GetString("Messages", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property MinExpValue() As String
+            Get
+                Return ResourceManager.GetString("MinExpValue", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property MinimizeImage() As String
+            Get
+                Return ResourceManager.GetString("MinimizeImage", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property MinQty() As String
+            Get
+                Return ResourceManager.GetString("MinQty", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property minQtyAlart() As String
+            Get
+                Return ResourceManager.GetString("minQtyAlart", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property missingdata() As String
+            Get
+                Return ResourceManager.GetString("missingdata", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property MLang() As String
+            Get
+                Return ResourceManager.GetString("MLang", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property mode() As String
+            Get
+                Return ResourceManager.GetString("mode", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Mofawadiah() As String
+            Get
+                Return ResourceManager.GetString("Mofawadiah", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Monday() As String
+            Get
+                Return ResourceManager.GetString("Monday", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property MoneyValue() As String
+            Get
+                Return ResourceManager.GetString("MoneyValue", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property month() As String
+            Get
+                Return ResourceManager.GetString("month", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property MonthChart() As String
+            Get
+                Return ResourceManager.GetString("MonthChart", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property MonthPreChart() As String
+            Get
+                Return ResourceManager.GetString("MonthPreChart", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Move() As String
+            Get
+                Return ResourceManager.GetString("Move", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property MoveQuantity() As String
+            Get
+                Return ResourceManager.GetString("MoveQuantity", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property MovingQuantity() As String
+            Get
+                Return ResourceManager.GetString("MovingQuantity", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property MPrinter() As String
+            Get
+                Return ResourceManager.GetString("MPrinter", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property MReports() As String
+            Get
+                Return ResourceManager.GetString("MReports", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Mrs() As String
+            Get
+                Return ResourceManager.GetString("Mrs", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property MSave() As String
+            Get
+                Return ResourceManager.GetString("MSave", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property MSetUpScreen() As String
+            Get
+                Return ResourceManager.GetString("MSetUpScreen", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Msg() As String
+            Get
+                Return ResourceManager.GetString("Msg", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property MsgConnectDB() As String
+            Get
+                Return ResourceManager.GetString("MsgConnectDB", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property multi() As String
+            Get
+                Return ResourceManager.GetString("multi", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property n() As String
+            Get
+                Return ResourceManager.GetString("n", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Name() As String
+            Get
+                Return ResourceManager.GetString("Name", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property NameProduct() As String
+            Get
+                Return ResourceManager.GetString("NameProduct", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property NeedStamp() As String
+            Get
+                Return ResourceManager.GetString("NeedStamp", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Net() As String
+            Get
+                Return ResourceManager.GetString("Net", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property New1() As String
+            Get
+                Return ResourceManager.GetString("New1", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property NewCost() As String
+            Get
+                Return ResourceManager.GetString("NewCost", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property NewCust() As String
+            Get
+                Return ResourceManager.GetString("NewCust", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property NewName() As String
+            Get
+                Return ResourceManager.GetString("NewName", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property NewQty() As String
+            Get
+                Return ResourceManager.GetString("NewQty", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property NextCreateDB() As String
+            Get
+                Return ResourceManager.GetString("NextCreateDB", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Nine() As String
+            Get
+                Return ResourceManager.GetString("Nine", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property No() As String
+            Get
+                Return ResourceManager.GetString("No", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property No1() As String
+            Get
+                Return ResourceManager.GetString("No1", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property NoAvailableDriver() As String
+            Get
+                Return ResourceManager.GetString("NoAvailableDriver", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property NoInvoicePrinted() As String
+            Get
+                Return ResourceManager.GetString("NoInvoicePrinted", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property NonActive() As String
+            Get
+                Return ResourceManager.GetString("NonActive", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property None() As String
+            Get
+                Return ResourceManager.GetString("None", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property NoOfCopies() As String
+            Get
+                Return ResourceManager.GetString("NoOfCopies", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property NoOfCust() As String
+            Get
+                Return ResourceManager.GetString("NoOfCust", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property NoOfItems() As String
+            Get
+                Return ResourceManager.GetString("NoOfItems", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property NoOfPrint() As String
+            Get
+                Return ResourceManager.GetString("NoOfPrint", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property NoOrder() As String
+            Get
+                Return ResourceManager.GetString("NoOrder", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property NoRenew() As String
+            Get
+                Return ResourceManager.GetString("NoRenew", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property NotAvailable() As String
+            Get
+                Return ResourceManager.GetString("NotAvailable", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Note() As String
+            Get
+                Return ResourceManager.GetString("Note", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Notes() As String
+            Get
+                Return ResourceManager.GetString("Notes", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property NotFamilyCombo() As String
+            Get
+                Return ResourceManager.GetString("NotFamilyCombo", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property NotItem() As String
+            Get
+                Return ResourceManager.GetString("NotItem", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property NUM() As String
+            Get
+                Return ResourceManager.GetString("NUM", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Number() As String
+            Get
+                Return ResourceManager.GetString("Number", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property NumberofCopies1() As String
+            Get
+                Return ResourceManager.GetString("NumberofCopies1", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property NumberOfInvoice() As String
+            Get
+                Return ResourceManager.GetString("NumberOfInvoice", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property NumberOfPayments() As String
+            Get
+                Return ResourceManager.GetString("NumberOfPayments", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property O() As String
+            Get
+                Return ResourceManager.GetString("O", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property O1() As String
+            Get
+                Return ResourceManager.GetString("O1", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property OfferName() As String
+            Get
+                Return ResourceManager.GetString("OfferName", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property OfferOrder() As String
+            Get
+                Return ResourceManager.GetString("OfferOrder", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property OfferPrice() As String
+            Get
+                Return ResourceManager.GetString("OfferPrice", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property OfferPriceChecker() As String
+            Get
+                Return ResourceManager.GetString("OfferPriceChecker", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property OfferQty() As String
+            Get
+                Return ResourceManager.GetString("OfferQty", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Ok() As String
+            Get
+                Return ResourceManager.GetString("Ok", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property OkActive() As String
+            Get
+                Return ResourceManager.GetString("OkActive", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property OKButton() As String
+            Get
+                Return ResourceManager.GetString("OKButton", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property OkD() As String
+            Get
+                Return ResourceManager.GetString("OkD", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property OkRenew() As String
+            Get
+                Return ResourceManager.GetString("OkRenew", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property okUpdate() As String
+            Get
+                Return ResourceManager.GetString("okUpdate", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property OL() As String
+            Get
+                Return ResourceManager.GetString("OL", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property OldFromDate() As String
+            Get
+                Return ResourceManager.GetString("OldFromDate", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property OldItems() As String
+            Get
+                Return ResourceManager.GetString("OldItems", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property OldQty() As String
+            Get
+                Return ResourceManager.GetString("OldQty", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property OldSupplier() As String
+            Get
+                Return ResourceManager.GetString("OldSupplier", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property OldToDate() As String
+            Get
+                Return ResourceManager.GetString("OldToDate", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property OnBank() As String
+            Get
+                Return ResourceManager.GetString("OnBank", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property One() As String
+            Get
+                Return ResourceManager.GetString("One", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property OneProdect() As String
+            Get
+                Return ResourceManager.GetString("OneProdect", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property OnlyReturnProcess() As String
+            Get
+                Return ResourceManager.GetString("OnlyReturnProcess", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property OpenCash() As String
+            Get
+                Return ResourceManager.GetString("OpenCash", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property OpenDrawer() As String
+            Get
+                Return ResourceManager.GetString("OpenDrawer", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property OpenImg() As String
+            Get
+                Return ResourceManager.GetString("OpenImg", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property OpenItemNo() As String
+            Get
+                Return ResourceManager.GetString("OpenItemNo", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property OpenLightCode() As String
+            Get
+                Return ResourceManager.GetString("OpenLightCode", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property OpenTime() As String
+            Get
+                Return ResourceManager.GetString("OpenTime", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Order() As String
+            Get
+                Return ResourceManager.GetString("Order", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property OrderCancel() As String
+            Get
+                Return ResourceManager.GetString("OrderCancel", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property OrderCash() As String
+            Get
+                Return ResourceManager.GetString("OrderCash", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property OrderCount() As String
+            Get
+                Return ResourceManager.GetString("OrderCount", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property OrderDate() As String
+            Get
+                Return ResourceManager.GetString("OrderDate", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property OrderedValue() As String
+            Get
+                Return ResourceManager.GetString("OrderedValue", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property OrderInformation() As String
+            Get
+                Return ResourceManager.GetString("OrderInformation", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property OrderInformationResolution() As String
+            Get
+                Return ResourceManager.GetString("OrderInformationResolution", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Orderlanguage() As String
+            Get
+                Return ResourceManager.GetString("Orderlanguage", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property orderlimit() As String
+            Get
+                Return ResourceManager.GetString("orderlimit", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property OrderNo() As String
+            Get
+                Return ResourceManager.GetString("OrderNo", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property OrderPrinter() As String
+            Get
+                Return ResourceManager.GetString("OrderPrinter", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property OrderSave() As String
+            Get
+                Return ResourceManager.GetString("OrderSave", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property OrderSettings() As String
+            Get
+                Return ResourceManager.GetString("OrderSettings", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property OrderSubTotal() As String
+            Get
+                Return ResourceManager.GetString("OrderSubTotal", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property OrderTax() As String
+            Get
+                Return ResourceManager.GetString("OrderTax", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property OrderType() As String
+            Get
+                Return ResourceManager.GetString("OrderType", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property OrderXPosition() As String
+            Get
+                Return ResourceManager.GetString("OrderXPosition", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property OrderYPosition() As String
+            Get
+                Return ResourceManager.GetString("OrderYPosition", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Other() As String
+            Get
+                Return ResourceManager.GetString("Other", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property OutCountAll() As String
+            Get
+                Return ResourceManager.GetString("OutCountAll", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property OutCountItems() As String
+            Get
+                Return ResourceManager.GetString("OutCountItems", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property OutCountItemsAll() As String
+            Get
+                Return ResourceManager.GetString("OutCountItemsAll", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property OutDetails() As String
+            Get
+                Return ResourceManager.GetString("OutDetails", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property OutDriverName() As String
+            Get
+                Return ResourceManager.GetString("OutDriverName", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property OutEmpName() As String
+            Get
+                Return ResourceManager.GetString("OutEmpName", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property OutEndDate() As String
+            Get
+                Return ResourceManager.GetString("OutEndDate", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property OutFromCash() As String
+            Get
+                Return ResourceManager.GetString("OutFromCash", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property OutPointName() As String
+            Get
+                Return ResourceManager.GetString("OutPointName", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property OutPrintReport() As String
+            Get
+                Return ResourceManager.GetString("OutPrintReport", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property OutPurchase() As String
+            Get
+                Return ResourceManager.GetString("OutPurchase", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property OutStartDate() As String
+            Get
+                Return ResourceManager.GetString("OutStartDate", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property OutTime() As String
+            Get
+                Return ResourceManager.GetString("OutTime", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Owner() As String
+            Get
+                Return ResourceManager.GetString("Owner", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property P() As String
+            Get
+                Return ResourceManager.GetString("P", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property P1() As String
+            Get
+                Return ResourceManager.GetString("P1", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PADesc() As String
+            Get
+                Return ResourceManager.GetString("PADesc", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Paid_Value() As String
+            Get
+                Return ResourceManager.GetString("Paid_Value", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PaidValue() As String
+            Get
+                Return ResourceManager.GetString("PaidValue", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PaidValue11() As String
+            Get
+                Return ResourceManager.GetString("PaidValue11", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PaperChekNo() As String
+            Get
+                Return ResourceManager.GetString("PaperChekNo", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PartGroup() As String
+            Get
+                Return ResourceManager.GetString("PartGroup", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PartPrecision() As String
+            Get
+                Return ResourceManager.GetString("PartPrecision", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PartReturnInv() As String
+            Get
+                Return ResourceManager.GetString("PartReturnInv", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PassEmpOrder() As String
+            Get
+                Return ResourceManager.GetString("PassEmpOrder", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PassOpenCash() As String
+            Get
+                Return ResourceManager.GetString("PassOpenCash", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PassReturnItem() As String
+            Get
+                Return ResourceManager.GetString("PassReturnItem", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PassSample() As String
+            Get
+                Return ResourceManager.GetString("PassSample", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Password() As String
+            Get
+                Return ResourceManager.GetString("Password", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PasswordsShow() As String
+            Get
+                Return ResourceManager.GetString("PasswordsShow", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Paste() As String
+            Get
+                Return ResourceManager.GetString("Paste", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PasteActive() As String
+            Get
+                Return ResourceManager.GetString("PasteActive", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PaswordRequired() As String
+            Get
+                Return ResourceManager.GetString("PaswordRequired", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PathTransfer() As String
+            Get
+                Return ResourceManager.GetString("PathTransfer", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PayBack() As String
+            Get
+                Return ResourceManager.GetString("PayBack", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PaybackPermiums() As String
+            Get
+                Return ResourceManager.GetString("PaybackPermiums", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PayByDearOrDears() As String
+            Get
+                Return ResourceManager.GetString("PayByDearOrDears", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PayDate() As String
+            Get
+                Return ResourceManager.GetString("PayDate", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Payed() As String
+            Get
+                Return ResourceManager.GetString("Payed", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PayedCurrency() As String
+            Get
+                Return ResourceManager.GetString("PayedCurrency", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Payment() As String
+            Get
+                Return ResourceManager.GetString("Payment", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PaymentDate() As String
+            Get
+                Return ResourceManager.GetString("PaymentDate", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PaymentProcessing() As String
+            Get
+                Return ResourceManager.GetString("PaymentProcessing", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PaymentType() As String
+            Get
+                Return ResourceManager.GetString("PaymentType", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PaymentTypes() As String
+            Get
+                Return ResourceManager.GetString("PaymentTypes", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PaymentValue() As String
+            Get
+                Return ResourceManager.GetString("PaymentValue", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PaymentVoucher() As String
+            Get
+                Return ResourceManager.GetString("PaymentVoucher", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PaymentWay() As String
+            Get
+                Return ResourceManager.GetString("PaymentWay", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PayMethod() As String
+            Get
+                Return ResourceManager.GetString("PayMethod", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PayPal() As String
+            Get
+                Return ResourceManager.GetString("PayPal", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PayPoint() As String
+            Get
+                Return ResourceManager.GetString("PayPoint", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PayTime() As String
+            Get
+                Return ResourceManager.GetString("PayTime", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PayType() As String
+            Get
+                Return ResourceManager.GetString("PayType", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PayTypeA() As String
+            Get
+                Return ResourceManager.GetString("PayTypeA", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PayValue() As String
+            Get
+                Return ResourceManager.GetString("PayValue", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PayVouchID() As String
+            Get
+                Return ResourceManager.GetString("PayVouchID", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PBarcode() As String
+            Get
+                Return ResourceManager.GetString("PBarcode", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PCost() As String
+            Get
+                Return ResourceManager.GetString("PCost", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PCurrentQnty() As String
+            Get
+                Return ResourceManager.GetString("PCurrentQnty", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Per() As String
+            Get
+                Return ResourceManager.GetString("Per", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Per2() As String
+            Get
+                Return ResourceManager.GetString("Per2", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Per3() As String
+            Get
+                Return ResourceManager.GetString("Per3", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PercentageMark() As String
+            Get
+                Return ResourceManager.GetString("PercentageMark", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PercentService() As String
+            Get
+                Return ResourceManager.GetString("PercentService", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PerDay() As String
+            Get
+                Return ResourceManager.GetString("PerDay", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Perday1() As String
+            Get
+                Return ResourceManager.GetString("Perday1", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PerformaInvoiceDirectPrintCopies() As String
+            Get
+                Return ResourceManager.GetString("PerformaInvoiceDirectPrintCopies", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PerformaInvType() As String
+            Get
+                Return ResourceManager.GetString("PerformaInvType", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PersonInfo() As String
+            Get
+                Return ResourceManager.GetString("PersonInfo", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PersonName() As String
+            Get
+                Return ResourceManager.GetString("PersonName", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PGiftValue() As String
+            Get
+                Return ResourceManager.GetString("PGiftValue", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PharmacyPercent() As String
+            Get
+                Return ResourceManager.GetString("PharmacyPercent", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Phone() As String
+            Get
+                Return ResourceManager.GetString("Phone", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Phone1() As String
+            Get
+                Return ResourceManager.GetString("Phone1", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Phone2() As String
+            Get
+                Return ResourceManager.GetString("Phone2", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PhoneNo() As String
+            Get
+                Return ResourceManager.GetString("PhoneNo", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PhoneNumber() As String
+            Get
+                Return ResourceManager.GetString("PhoneNumber", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PID() As String
+            Get
+                Return ResourceManager.GetString("PID", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PintOnSavePaymentVoucher() As String
+            Get
+                Return ResourceManager.GetString("PintOnSavePaymentVoucher", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PL() As String
+            Get
+                Return ResourceManager.GetString("PL", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PleaseClickSaveAndNext() As String
+            Get
+                Return ResourceManager.GetString("PleaseClickSaveAndNext", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PleaseEnter() As String
+            Get
+                Return ResourceManager.GetString("PleaseEnter", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PleaseWait() As String
+            Get
+                Return ResourceManager.GetString("PleaseWait", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property plus() As String
+            Get
+                Return ResourceManager.GetString("plus", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PlzWait() As String
+            Get
+                Return ResourceManager.GetString("PlzWait", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PName() As String
+            Get
+                Return ResourceManager.GetString("PName", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Point() As String
+            Get
+                Return ResourceManager.GetString("Point", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PointBalance() As String
+            Get
+                Return ResourceManager.GetString("PointBalance", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PointCard() As String
+            Get
+                Return ResourceManager.GetString("PointCard", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PointCardAsVisaNumber() As String
+            Get
+                Return ResourceManager.GetString("PointCardAsVisaNumber", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PointCount() As String
+            Get
+                Return ResourceManager.GetString("PointCount", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PointCount1() As String
+            Get
+                Return ResourceManager.GetString("PointCount1", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PointID() As String
+            Get
+                Return ResourceManager.GetString("PointID", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PointInfo() As String
+            Get
+                Return ResourceManager.GetString("PointInfo", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PointName() As String
+            Get
+                Return ResourceManager.GetString("PointName", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PointName2() As String
+            Get
+                Return ResourceManager.GetString("PointName2", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PointNameWS() As String
+            Get
+                Return ResourceManager.GetString("PointNameWS", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PointnDesc() As String
+            Get
+                Return ResourceManager.GetString("PointnDesc", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PointNo() As String
+            Get
+                Return ResourceManager.GetString("PointNo", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PointNumber() As String
+            Get
+                Return ResourceManager.GetString("PointNumber", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property points() As String
+            Get
+                Return ResourceManager.GetString("points", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PointsCountRecived() As String
+            Get
+                Return ResourceManager.GetString("PointsCountRecived", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PointValue() As String
+            Get
+                Return ResourceManager.GetString("PointValue", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PointValue1() As String
+            Get
+                Return ResourceManager.GetString("PointValue1", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PortNo() As String
+            Get
+                Return ResourceManager.GetString("PortNo", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PortNo1() As String
+            Get
+                Return ResourceManager.GetString("PortNo1", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property POSID() As String
+            Get
+                Return ResourceManager.GetString("POSID", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Position() As String
+            Get
+                Return ResourceManager.GetString("Position", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PosNo() As String
+            Get
+                Return ResourceManager.GetString("PosNo", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property POSSolution() As String
+            Get
+                Return ResourceManager.GetString("POSSolution", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property pPoints() As String
+            Get
+                Return ResourceManager.GetString("pPoints", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PPrintBarcode() As String
+            Get
+                Return ResourceManager.GetString("PPrintBarcode", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PreHour() As String
+            Get
+                Return ResourceManager.GetString("PreHour", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PremDate() As String
+            Get
+                Return ResourceManager.GetString("PremDate", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PremiumCount() As String
+            Get
+                Return ResourceManager.GetString("PremiumCount", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PremiumDetails() As String
+            Get
+                Return ResourceManager.GetString("PremiumDetails", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PremiumInfo() As String
+            Get
+                Return ResourceManager.GetString("PremiumInfo", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PremiumReceiptTotal() As String
+            Get
+                Return ResourceManager.GetString("PremiumReceiptTotal", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Premiums() As String
+            Get
+                Return ResourceManager.GetString("Premiums", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PremiumSalesTotal() As String
+            Get
+                Return ResourceManager.GetString("PremiumSalesTotal", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PremiumsRep() As String
+            Get
+                Return ResourceManager.GetString("PremiumsRep", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PremiumValue() As String
+            Get
+                Return ResourceManager.GetString("PremiumValue", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Premuims() As String
+            Get
+                Return ResourceManager.GetString("Premuims", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PremuimsTotal() As String
+            Get
+                Return ResourceManager.GetString("PremuimsTotal", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Premum() As String
+            Get
+                Return ResourceManager.GetString("Premum", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PremVoucherNo() As String
+            Get
+                Return ResourceManager.GetString("PremVoucherNo", resourceCulture)
+            End Get
+        End Property
+
+    End Module
+End Namespace

@@ -1,0 +1,2 @@
+Partial Class dtReceiptVoucher
+End Class

@@ -1,0 +1,2 @@
+Partial Class dtsOrderInformation
+End Class

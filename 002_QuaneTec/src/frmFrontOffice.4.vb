@@ -1,0 +1,262 @@
+Imports System.Drawing.Printing
+Imports System.Windows.Forms
+Imports CrystalDecisions.CrystalReports.Engine
+Imports System.Math
+Imports System.Data.Common
+Imports System.IO.Ports
+Imports POSDataAccess
+Imports POSBuissnes
+Imports System.Drawing
+Imports System.Net.Http
+Imports CrystalDecisions.Shared
+
+Partial Public Class frmFrontOffice
+    Inherits System.Windows.Forms.Form
+
+#Region "Define Order Secreen"
+#End Region
+
+
+    ''' <summary>
+    ''' Turns Nothing and DBNull into an empty string.
+    ''' </summary>
+    Private Function HandleNullValue(ByVal value As Object) As String
+        If value Is Nothing OrElse IsDBNull(value) Then
+            Return ""
+        Else
+            Return value.ToString()
+        End If
+    End Function
+    Private Sub FillTypePrice()
+        Dim DtPriceCombo As New DataTable
+        DtPriceCombo = Rest.GetPriceType(False)
+        cmbTypePrice.DataSource = DtPriceCombo
+        If InterfaceLanguage = InterfaceArabic Then
+            cmbTypePrice.DisplayMember = "PriceDecAr"
+        Else
+            cmbTypePrice.DisplayMember = "PriceDecEn"
+        End If
+
+        cmbTypePrice.ValueMember = "Price_ID"
+        ' The gift row is added after the table is bound, so it appears in the combo.
+        Dim PriceGift As DataRow = DtPriceCombo.NewRow()
+        If Gifts = True Then
+            PriceGift("Price_ID") = "4"
+            If InterfaceLanguage = InterfaceArabic Then
+
+                ' Only the current language's description column is filled, so the row shows blank
+                ' if the language changes without refilling the list.
+                PriceGift("PriceDecAr") = "هدايا"
+            Else
+                PriceGift("PriceDecEn") = "Gifts"
+
+            End If
+
+            ' The gift row goes in at position 3, which makes it the fourth entry.
+            DtPriceCombo.Rows.InsertAt(PriceGift, 3)
+        End If
+    End Sub
+    Private Sub frmFrontOffice_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+
+        If ActiveScreens = True Then
+            If PosFromTxt = "1" Then
+                Dim pF1KEY, pF1KP, pF2KEY, pF2KP, pF3KEY, pF3KP, pF4KEY, pF4KP, pF5KEY, pF5KP, pF6KEY, pF6KP As Keys
+                Dim pF1P5, pF2P5, pF3P5, pF4P5, pF5P5, pF6P5 As Keys
+                ' If a setting is empty or does not parse, TryParse leaves its key as Keys.None.
+                System.Enum.TryParse(Of Keys)(F1MN, pF1KEY)
+                System.Enum.TryParse(Of Keys)(F1MP, pF1KP)
+                System.Enum.TryParse(Of Keys)(F2MN, pF2KEY)
+                System.Enum.TryParse(Of Keys)(F2MP, pF2KP)
+                System.Enum.TryParse(Of Keys)(F3MN, pF3KEY)
+                System.Enum.TryParse(Of Keys)(F3MP, pF3KP)
+                System.Enum.TryParse(Of Keys)(F4MN, pF4KEY)
+                System.Enum.TryParse(Of Keys)(F4MP, pF4KP)
+                System.Enum.TryParse(Of Keys)(F5MN, pF5KEY)
+                System.Enum.TryParse(Of Keys)(F5MP, pF5KP)
+                System.Enum.TryParse(Of Keys)(F6MN, pF6KEY)
+                System.Enum.TryParse(Of Keys)(F6MP, pF6KP)
+                System.Enum.TryParse(Of Keys)(F1P5, pF1P5)
+                System.Enum.TryParse(Of Keys)(F2P5, pF2P5)
+                System.Enum.TryParse(Of Keys)(F3P5, pF3P5)
+                System.Enum.TryParse(Of Keys)(F4P5, pF4P5)
+                System.Enum.TryParse(Of Keys)(F5P5, pF5P5)
+                System.Enum.TryParse(Of Keys)(F6P5, pF6P5)
+
+                If Me.ActiveControl.Name = "tbBarCode" Then
+
+                    ' The first matching branch wins, so a key assigned to two screens only
+                    ' reaches the earlier one. A screen-3 key matches but does nothing, which also
+                    ' stops later screens from receiving it.
+                    If e.KeyCode = pF1KP Then
+                        ofrmOrderSecreen.frmOrderSecreen_KeyDown(sender, e)
+                    ElseIf e.KeyCode = pF1KEY Then
+                        ofrmOrderSecreen.frmOrderSecreen_KeyDown(sender, e)
+                    ElseIf e.KeyCode = pF1P5 Then
+                        ofrmOrderSecreen.frmOrderSecreen_KeyDown(sender, e)
+                    ElseIf e.KeyCode = pF3KP Then
+                    ElseIf e.KeyCode = pF3KEY Then
+                    ElseIf e.KeyCode = pF3P5 Then
+                    ElseIf e.KeyCode = pF4KP Then
+                        ofrmOrderSecreen4.frmOrderSecreen4_KeyDown(sender, e)
+                    ElseIf e.KeyCode = pF4KEY Then
+                        ofrmOrderSecreen4.frmOrderSecreen4_KeyDown(sender, e)
+                    ElseIf e.KeyCode = pF4P5 Then
+                        ofrmOrderSecreen4.frmOrderSecreen4_KeyDown(sender, e)
+                    ElseIf e.KeyCode = pF5KP Then
+                        ofrmOrderSecreen5.frmOrderSecreen5_KeyDown(sender, e)
+                    ElseIf e.KeyCode = pF5KEY Then
+                        ofrmOrderSecreen5.frmOrderSecreen5_KeyDown(sender, e)
+                    ElseIf e.KeyCode = pF5P5 Then
+                        ofrmOrderSecreen5.frmOrderSecreen5_KeyDown(sender, e)
+                    ElseIf e.KeyCode = pF6KP Then
+                        ofrmOrderSecreen6.frmOrderSecreen6_KeyDown(sender, e)
+                    ElseIf e.KeyCode = pF6KEY Then
+                        ofrmOrderSecreen6.frmOrderSecreen6_KeyDown(sender, e)
+                    ElseIf e.KeyCode = pF6P5 Then
+                        ofrmOrderSecreen6.frmOrderSecreen6_KeyDown(sender, e)
+                    End If
+                Else
+                    If e.KeyCode = pF1KP Then
+                        ofrmOrderSecreen.frmOrderSecreen_KeyDown(sender, e)
+                    ElseIf e.KeyCode = pF1KEY Then
+                        ofrmOrderSecreen.frmOrderSecreen_KeyDown(sender, e)
+                    ElseIf e.KeyCode = pF1P5 Then
+                        ofrmOrderSecreen.frmOrderSecreen_KeyDown(sender, e)
+                    ElseIf e.KeyCode = pF3KP Then
+                    ElseIf e.KeyCode = pF3KEY Then
+                    ElseIf e.KeyCode = pF3P5 Then
+                    ElseIf e.KeyCode = pF4KP Then
+                        ofrmOrderSecreen4.frmOrderSecreen4_KeyDown(sender, e)
+                    ElseIf e.KeyCode = pF4KEY Then
+                        ofrmOrderSecreen4.frmOrderSecreen4_KeyDown(sender, e)
+                    ElseIf e.KeyCode = pF4P5 Then
+                        ofrmOrderSecreen4.frmOrderSecreen4_KeyDown(sender, e)
+                    ElseIf e.KeyCode = pF5KP Then
+                        ofrmOrderSecreen5.frmOrderSecreen5_KeyDown(sender, e)
+                    ElseIf e.KeyCode = pF5KEY Then
+                        ofrmOrderSecreen5.frmOrderSecreen5_KeyDown(sender, e)
+                    ElseIf e.KeyCode = pF5P5 Then
+                        ofrmOrderSecreen5.frmOrderSecreen5_KeyDown(sender, e)
+                    ElseIf e.KeyCode = pF6KP Then
+                        ofrmOrderSecreen6.frmOrderSecreen6_KeyDown(sender, e)
+                    ElseIf e.KeyCode = pF6KEY Then
+                        ofrmOrderSecreen6.frmOrderSecreen6_KeyDown(sender, e)
+                    ElseIf e.KeyCode = pF6P5 Then
+                        ofrmOrderSecreen6.frmOrderSecreen6_KeyDown(sender, e)
+                    End If
+                End If
+
+
+            End If
+        End If
+        ' Focus stays on the customer combo. Otherwise it returns to the phone field while caller
+        ' mode is on, or else to the barcode field unless auto repair is active.
+        If Me.ActiveControl.Name = "cmdCustumerName" Then
+        ElseIf CallChBox.Checked Then
+            PhoneNO.Focus()
+        Else
+            If bSysIsAutoRepair = False Then
+                tbBarCode.Focus()
+            End If
+        End If
+    End Sub
+
+    Public Function ReceiveSerialData() As String
+#Region "ExistFiles"
+        Dim Str1, Str2 As String
+        Dim Arr() As String
+        Dim Arr2() As String
+        'Textfile name Like(Year of date+month+day+time+minutes+sec)
+        Dim Day As String
+        ' Each part is padded to two digits so the folder name is yyyyMMdd and Str1 is HHmmss. For
+        ' example, hour 9, minute 7 and second 3 give "090703".
+        Day = Now.Day
+        If Day < 10 Then
+            Day = "0" + Day
+        End If
+        Dim Month As String
+        Month = Now.Month
+        If Month < 10 Then
+            Month = "0" + Month
+        End If
+        Str2 = Now.Year & Month & Day
+        Dim Hour As String
+        Hour = Now.Hour
+        If Hour < 10 Then
+            Hour = "0" + Hour
+        End If
+        Dim Minute As String
+        Minute = Now.Minute
+        If Minute < 10 Then
+            Minute = "0" + Minute
+        End If
+        Dim Second As String
+        Second = Now.Second
+        If Second < 10 Then
+            Second = "0" + Second
+        End If
+        Str1 = Hour + Minute + Second
+#End Region
+#Region "Select*_*.Dat Files"
+        Dim myfiles() As String
+        Dim Str3 As String
+        Dim S As String
+        Dim SV As String
+        Try
+            ' A missing date folder throws here, and the catch returns an empty string. A folder
+            ' with no .Dat files skips the loop, and the function then returns Nothing rather than
+            ' an empty string.
+            myfiles = System.IO.Directory.GetFiles("C:\TMNData\" & Str2 & "\1", "*.Dat")
+        Catch ex As Exception
+
+            SV = ""
+            ReceiveSerialData = SV
+            Exit Function
+        End Try
+        ' Each file overwrites SV, so only the last file GetFiles returns decides the result. If
+        ' that file is older than the window, the result is empty even when an earlier file
+        ' matched.
+        For Each S In myfiles
+            Str3 = S
+            ' GetFiles returns paths that start with the searched folder, so splitting on that
+            ' prefix leaves the file name in Arr(1).
+            Arr = Split(Str3, "C:\TMNData\" & Str2 & "\1\")
+            Str3 = Arr(1)
+            ' File names must have at least four dash-separated fields, or Arr(3) throws. The
+            ' first field is read as a time and the fourth as the phone number.
+            Arr = Split(Str3, "-")
+            ' Both sides are compared as plain numbers, not as times. For example, at 09:07:03
+            ' Str1 is "090703", so any file whose first field is above 90694 counts as recent.
+            If Val(Arr(0)) > Val(Str1) - 9 Then
+
+                ' The "0" prefix is added to the number taken from the file name.
+                SV = "0" & Arr(3)
+            Else
+                SV = ""
+
+            End If
+
+
+        Next
+#End Region
+
+        ReceiveSerialData = SV
+
+    End Function
+
+    Public Sub iNotifyRoutine(ByVal iEventStatus As Long)
+    End Sub
+
+    Public Function ReceiveSerialData2() As String
+    End Function
+
+    Private Sub pnpproce_KeyUp(ByVal KeyCode As Integer, ByVal Shift As Integer)
+        Select Case KeyCode
+            Case 13 ' enter key is pressed in Point Of Sale Form
+
+        End Select
+    End Sub
+
+
+
+End Class

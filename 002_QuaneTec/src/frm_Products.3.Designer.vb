@@ -1,0 +1,53 @@
+Partial Class frm_Products
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cmbScaleType As System.Windows.Forms.ComboBox
+    Friend WithEvents btn_RefreshList As System.Windows.Forms.Button
+    Friend WithEvents gvScaleItem As System.Windows.Forms.DataGridView
+    Friend WithEvents btnExportScaleItems As System.Windows.Forms.Button
+    Friend WithEvents lbl_ScaleType As System.Windows.Forms.Label
+    Friend WithEvents TabP_barcodePrintOption As System.Windows.Forms.TabPage
+    Friend WithEvents GB_4F6 As System.Windows.Forms.GroupBox
+    Friend WithEvents GB_PrintShliftBarcode As System.Windows.Forms.GroupBox
+    Friend WithEvents ddl_BarcodeMainCat As System.Windows.Forms.ComboBox
+    Friend WithEvents Btn_PrintBarcodeQty As System.Windows.Forms.Button
+    Friend WithEvents Btn_PrintBarcodeQtyGenerate As System.Windows.Forms.Button
+    Friend WithEvents CB_BarcodrMainCat As System.Windows.Forms.CheckBox
+    Friend WithEvents ddl_BarcodeSubCat As System.Windows.Forms.ComboBox
+    Friend WithEvents CB_BarcodeSubCat As System.Windows.Forms.CheckBox
+    Friend WithEvents RB_ShilfTag As System.Windows.Forms.RadioButton
+    Friend WithEvents RB_A4 As System.Windows.Forms.RadioButton
+    Friend WithEvents RB_A10 As System.Windows.Forms.RadioButton
+    Friend WithEvents lbl_Printer As System.Windows.Forms.Label
+    Friend WithEvents lbl_QtyPrint As System.Windows.Forms.Label
+    Friend WithEvents txtQtyPrint As System.Windows.Forms.TextBox
+    Friend WithEvents lbl_No1 As System.Windows.Forms.Label
+    Friend WithEvents txtP_No1 As System.Windows.Forms.TextBox
+    Friend WithEvents txtNote As System.Windows.Forms.TextBox
+    Friend WithEvents btn_PrintBarcode2 As System.Windows.Forms.Button
+    Friend WithEvents btn_SaveBarcodeOption As System.Windows.Forms.Button
+    Friend WithEvents cb_PrintOnSave As System.Windows.Forms.CheckBox
+    Friend WithEvents cb_PrintNote As System.Windows.Forms.CheckBox
+    Friend WithEvents TabP_Cost As System.Windows.Forms.TabPage
+    Friend WithEvents cmbSuppliers As System.Windows.Forms.ComboBox
+    Friend WithEvents lbl_Supplier1 As System.Windows.Forms.Label
+    Friend WithEvents Btn_SupplierCost As System.Windows.Forms.Button
+    Friend WithEvents Btn_Show2 As System.Windows.Forms.Button
+    Friend WithEvents Btn_ItemsTrans As System.Windows.Forms.Button
+    Friend WithEvents Btn_EditPriceByCost As System.Windows.Forms.Button
+    Friend WithEvents Btn_ExportToExcel As System.Windows.Forms.Button
+    Friend WithEvents lblCount As System.Windows.Forms.Label
+    Friend WithEvents lbl_Qty1 As System.Windows.Forms.Label
+    Friend WithEvents lbl_PriceSaleJomla As System.Windows.Forms.Label
+    Friend WithEvents lblTotalSalePrice2 As System.Windows.Forms.Label
+    Friend WithEvents lbQnty As System.Windows.Forms.Label
+    Friend WithEvents lbl_TotalProfitVirual As System.Windows.Forms.Label
+    Friend WithEvents CB_MainCategories2 As System.Windows.Forms.CheckBox
+    Friend WithEvents ComMainCategories2 As System.Windows.Forms.ComboBox
+    Friend WithEvents CB_ComCategories As System.Windows.Forms.CheckBox
+    Friend WithEvents ComCategories2 As System.Windows.Forms.ComboBox
+    Friend WithEvents CB_UpdateOld As System.Windows.Forms.CheckBox
+    Friend WithEvents CB_Barcode As System.Windows.Forms.CheckBox
+    Friend WithEvents txt_brcode As System.Windows.Forms.TextBox
+    Friend WithEvents Btn_Excel As System.Windows.Forms.Button
+End Class

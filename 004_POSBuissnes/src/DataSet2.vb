@@ -1,0 +1,2 @@
+Partial Public Class DataSet2
+End Class

@@ -1,0 +1,12 @@
+Imports POSBuissnes
+''' <summary>
+''' Empty class in the POSDataAccess namespace, with no members.
+''' </summary>
+Public Class clsCompany
+
+#Region ""
+
+
+#End Region
+
+End Class

@@ -1,0 +1,7 @@
+Imports POSBuissnes
+''' <summary>
+''' Empty class in the POSDataAccess namespace, with no members.
+''' </summary>
+Public Class clsHold
+  
+End Class

@@ -1,0 +1,8 @@
+Imports POSBuissnes
+''' <summary>
+''' Empty class in the POSDataAccess namespace, with no members.
+''' </summary>
+Public Class clsPoints
+
+    
+End Class

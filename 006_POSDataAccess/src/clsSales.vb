@@ -1,0 +1,6 @@
+''' <summary>
+''' The class holds no members, so nothing on it can be called or set.
+''' </summary>
+Public Class clsSales
+
+End Class

@@ -1,0 +1,397 @@
+Imports System.Net
+Imports System.Threading
+Imports System.IO
+Imports System.Net.Sockets
+Public Class Frm_Update
+    Dim SqlFile As String = ""
+    Dim rootDrive As String = System.IO.Path.GetPathRoot(System.AppDomain.CurrentDomain.BaseDirectory)
+    Dim PathDownload As String = System.IO.Path.Combine(rootDrive, "Update")
+    Private Sub Frm_Update_Load(sender As Object, e As EventArgs) Handles Me.Load
+
+        DeleteDirectory(PathDownload)
+        If My.Computer.FileSystem.DirectoryExists(PathDownload) = True Then
+            Try
+                For Each oDir In Directory.GetDirectories(PathDownload)
+                    My.Computer.FileSystem.RenameDirectory(oDir, DateTime.Now.ToString("dd-MM-yyyy") & Date.Now.Hour & Date.Now.Minute & Date.Now.Second)
+                    Exit For
+                Next
+            Catch ex As Exception
+
+            End Try
+        End If
+
+        Try
+            Me.Location = New Point(Screen.PrimaryScreen.Bounds.Width / 4, Screen.PrimaryScreen.Bounds.Height / 14)
+            Dim oProcess() As Process = Process.GetProcessesByName("QuaneTec")
+            For i As Integer = 0 To oProcess.Count - 1
+
+                oProcess(i).Kill()
+
+            Next
+        Catch ex As Exception
+
+        End Try
+
+        If TestConnection() Then
+            Prog_Trans.Visible = True
+            Timer_Update.Start()
+        Else
+            lbl_Update.Visible = True
+            lbl_Update.Text = "تعذر الوصول لقاعدة البيانات"
+        End If
+
+    End Sub
+    Private Sub DownloadUpdateFromServer()
+        Dim Cvalue As String = ""
+        Dim lang As String
+        Dim sr As New StreamReader(Directory.GetCurrentDirectory & "\LoginLanguage.txt")
+        lang = sr.ReadLine()
+        sr.Close()
+        Dim Message As String = ""
+
+        Dim MyInfo As String = ClsbackUp.MyInfo()
+
+        Dim Infos() As String = MyInfo.Split(";")
+
+        Try
+            Dim client As New System.Net.Sockets.TcpClient
+            Dim Ip = Decrypt(Infos(0))
+            Dim port = Decrypt(Infos(1))
+            client.Connect(Decrypt(Infos(0)), CInt(Decrypt(Infos(1))))
+        Catch ex As Exception
+            If lang = 2 Then
+                Message = "تعذر الاتصال بالسيرفر"
+            Else
+                Message = "Connection Failed"
+
+            End If
+            MsgBox(Message)
+            ControlBox = True
+            Me.Close()
+            Exit Sub
+        End Try
+
+
+        Dim WebRequestObject = New System.Net.WebClient()
+
+
+        WebRequestObject.Credentials = New _
+            System.Net.NetworkCredential(Decrypt(Infos(2)), Decrypt(Infos(3)))
+
+
+        Dim WebString As String = WebRequestObject.DownloadString(Decrypt(Infos(4)) + "/update.txt")
+
+        Dim SR10 As System.IO.StreamReader = My.Computer.FileSystem.OpenTextFileReader(Directory.GetCurrentDirectory & "\Version.txt")
+
+        Cvalue = SR10.ReadLine
+        SR10.Close()
+        If Val(Cvalue) = Val(WebString) Then
+            Close()
+            Process.Start(Directory.GetCurrentDirectory & "\QuaneTec.exe")
+
+            Exit Sub
+        Else
+
+            lbl_Update.Visible = True
+            lbl_Update.Refresh()
+            Prog_Trans.Visible = True
+            Dim i1 = 1
+            Do
+                Prog_Trans.Value = i1
+                lbl_Update.ForeColor = Color.Red
+                lbl_Update.Text = " Please wait. ...updating ... %" & i1
+                lbl_Update.Refresh()
+                Prog_Trans.Refresh()
+                System.Threading.Thread.Sleep(10)
+                i1 = i1 + 1
+            Loop Until i1 > 5
+
+            Dim SR22 As System.IO.StreamWriter
+
+            Dim runtimeUpTo As String = ""
+            runtimeUpTo = "RuntimeUpTo" & DateTime.Now.ToString("dd-MM-yyyy") & "-" & Date.Now.Hour & "-" & Date.Now.Minute & "-" & Date.Now.Second
+            Dim Diradd00 As String = Directory.GetCurrentDirectory
+
+            If My.Computer.FileSystem.DirectoryExists(Directory.GetDirectoryRoot(Directory.GetCurrentDirectory) & "\MassPos") = False Then
+
+                My.Computer.FileSystem.CreateDirectory(Directory.GetDirectoryRoot(Directory.GetCurrentDirectory) & "\MassPos")
+
+            End If
+
+            Dim dir2 As String
+            dir2 = System.IO.Path.GetDirectoryName(Diradd00)
+
+            Dim BackupPath As String = dir2 + "\MassPos" + runtimeUpTo
+            'Backup rollback
+
+            My.Computer.FileSystem.CopyDirectory(Directory.GetCurrentDirectory, BackupPath, FileIO.UIOption.OnlyErrorDialogs, FileIO.UICancelOption.ThrowException)
+
+            Dim i2 = 6
+            Do
+                Prog_Trans.Value = i2
+                lbl_Update.ForeColor = Color.Red
+                lbl_Update.Text = " Please wait updating ... %" & i2
+                lbl_Update.Refresh()
+                Prog_Trans.Refresh()
+                System.Threading.Thread.Sleep(10)
+                i2 = i2 + 1
+            Loop Until i2 > 15
+
+            Dim Path2221 As String = Decrypt(Infos(4))
+            Dim checkCredential2 As New NetworkCredential(Decrypt(Infos(2)), Decrypt(Infos(3)))
+            Dim FileName As String = ""
+
+            Try
+
+                Dim serverRequest1 As FtpWebRequest = FtpWebRequest.Create(Path2221)
+                serverRequest1.Method = WebRequestMethods.Ftp.ListDirectory
+                serverRequest1.Credentials = checkCredential2
+                Try
+                    Using serverResponse4 As FtpWebResponse = serverRequest1.GetResponse()
+                        Using stream1 As Stream = serverResponse4.GetResponseStream
+                            Using readStream1 As StreamReader = New StreamReader(stream1)
+
+                                Do Until readStream1.EndOfStream
+                                    ServicePointManager.Expect100Continue = False
+                                    Dim line As String = readStream1.ReadLine()
+
+                                    If Not IsPlainFileName(line) Then
+                                        Continue Do
+                                    End If
+
+                                    If line.Contains(".rar") Then
+                                        FileName = line
+
+                                        ServicePointManager.Expect100Continue = False
+
+                                        My.Computer.Network.DownloadFile(Path2221 + FileName, PathDownload + "\" + FileName, Decrypt(Infos(2)), Decrypt(Infos(3)))
+                                        My.Computer.FileSystem.RenameFile(PathDownload + "\" + FileName, "Debug.rar")
+                                        Unrar.UnRar(PathDownload + "\", PathDownload + "\Debug.rar")
+                                        SqlFile = line
+                                    ElseIf line.Contains(".sql") Then
+
+                                        SqlFile = line
+
+                                        ServicePointManager.Expect100Continue = False
+
+                                        My.Computer.Network.DownloadFile(Path2221 + SqlFile, PathDownload + "\" + SqlFile, Decrypt(Infos(2)), Decrypt(Infos(3)))
+                                    End If
+
+                                Loop
+                            End Using
+                        End Using
+                    End Using
+
+
+                Catch ex As Exception
+
+                    lbl_Update.Text = ""
+                    If lang = 2 Then
+                        Message = "لم تتم عملية التحديث"
+                    Else
+                        Message = "Update not completed"
+
+                    End If
+                    lbl_Update.ForeColor = Color.Red
+                    lbl_Update.Visible = True
+                    lbl_Update.Text = Message
+                    ControlBox = True
+                    Exit Sub
+
+                End Try
+                updatedb()
+                Thread.Sleep(5000)
+                If FileName.Contains(".rar") Then
+
+
+                    Dim x = FileName.IndexOf(".")
+
+                    My.Computer.FileSystem.CopyDirectory(PathDownload + "\" + FileName.Substring(0, x), Directory.GetCurrentDirectory, FileIO.UIOption.OnlyErrorDialogs, FileIO.UICancelOption.ThrowException)
+
+                    Try
+                        Dim SourceFilePath() As String = Directory.GetFiles(PathDownload + "\" + FileName.Substring(0, x))
+                        For Each sourcefile As String In SourceFilePath
+                            Dim fileName1 As String = Path.GetFileName(sourcefile)
+                            Dim destinationFile As String = Path.Combine(Directory.GetCurrentDirectory(), fileName1)
+                            File.Copy(sourcefile, destinationFile, True)
+                        Next
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message)
+                        lbl_Update.Text = "Please copy the files from update Folder to runtime"
+                    End Try
+
+                End If
+
+                Thread.Sleep(5000)
+                Dim i3 = 17
+                Do
+                    Prog_Trans.Value = i3
+                    lbl_Update.ForeColor = Color.Black
+                    lbl_Update.Text = " Updating Database  .... %" & i3
+                    lbl_Update.Refresh()
+                    i3 = i3 + 1
+                Loop Until i3 > 59
+                Thread.Sleep(5)
+                Dim i4 = 36
+                Do
+                    Prog_Trans.Value = i4
+                    lbl_Update.ForeColor = Color.Blue
+                    lbl_Update.Text = " Coping new files  .... %" & i4
+
+                    lbl_Update.Refresh()
+                    i4 = i4 + 1
+                Loop Until i4 > 60
+                Thread.Sleep(500)
+                Dim i5 = 61
+
+                Do
+                    Prog_Trans.Value = i5
+
+                    lbl_Update.Text = "Updating Version >>>>%" & i5
+
+                    lbl_Update.Refresh()
+                    i5 = i5 + 1
+                Loop Until i5 > 75
+                Thread.Sleep(5000)
+
+                Dim path6 As String = Directory.GetCurrentDirectory & "\Version.txt"
+
+
+                If File.Exists(path6) Then
+                    File.Delete(path6)
+                End If
+                File.Create(path6).Dispose()
+                SR22 = New StreamWriter(path6, True)
+
+                SR22.Write(WebString)
+                SR22.Close()
+                Dim i6 = 76
+
+                Do
+                    Prog_Trans.Value = i6
+                    Thread.Sleep(50)
+                    lbl_Update.Text = " Thank you ... %" & i6
+                    lbl_Update.Refresh()
+                    Thread.Sleep(100)
+                    i6 = i6 + 1
+                Loop Until i6 > 100
+            Catch ex As Exception
+
+                lbl_Update.Text = ""
+                If lang = 2 Then
+                    Message = "لم تتم عملية التحديث"
+                Else
+                    Message = "Update not completed"
+
+                End If
+                lbl_Update.ForeColor = Color.Red
+                lbl_Update.Visible = True
+                lbl_Update.Text = Message
+                ControlBox = True
+                Exit Sub
+
+            End Try
+        End If
+
+
+        Dim Path11 As String = Directory.GetCurrentDirectory & "\Done.txt"
+
+
+        If File.Exists(Path11) Then
+            File.Delete(Path11)
+        End If
+        File.Create(Path11).Dispose()
+        Dim SR11 As StreamWriter = New StreamWriter(Path11, True)
+        SR11.Write("Done")
+        SR11.Close()
+        lbl_Update.ForeColor = Color.Green
+
+
+        If lang = 2 Then
+            Message = "عملية التحديث تمت بنجاح"
+        Else
+            Message = "Update completed successfully"
+
+        End If
+        lbl_Update.Text = Message
+        lbl_Update.Refresh()
+        Thread.Sleep(500)
+
+        Close()
+
+        Process.Start(Directory.GetCurrentDirectory & "\QuaneTec.exe")
+    End Sub
+    Private Sub Timer_Update_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Timer_Update.Tick
+        lbl_Time.Text = Val(lbl_Time.Text) + 1
+        If Val(lbl_Time.Text) = 10 Then
+
+            DownloadUpdateFromServer()
+        End If
+    End Sub
+    Private Function IsPlainFileName(ByVal name As String) As Boolean
+        Return Not String.IsNullOrEmpty(name) AndAlso
+            name.IndexOfAny(System.IO.Path.GetInvalidFileNameChars()) < 0 AndAlso
+            name <> "." AndAlso name <> ".." AndAlso
+            String.Equals(System.IO.Path.GetFileName(name), name, StringComparison.Ordinal)
+    End Function
+
+    Private Sub DeleteDirectory(ByVal path As String)
+        If System.IO.Directory.Exists(path) Then
+
+
+            Try
+                System.IO.Directory.Delete(path, True)
+            Catch ex As Exception
+            End Try
+        End If
+
+    End Sub
+
+    Private Sub updatedb()
+        If TestConnection() Then
+            Try
+
+
+                Dim ArrCon() As String = ConStr.Split(";")
+                Dim ArrCs() As String = ArrCon(0).Split("=")
+                Dim svrName As String = ArrCs(1)
+
+                Dim ArrDatabase() As String = ArrCon(5).Split("=")
+                Dim dbName As String = ArrDatabase(1)
+
+
+                SqlFile = PathDownload + "\updatedb.sql"
+                Dim Path As String = PathDownload + "\SQlBat.bat"
+
+                If File.Exists(Path) Then
+                    File.Delete(Path)
+
+                End If
+                Dim SR1 As StreamWriter = New StreamWriter(Path, True)
+                SR1.Write("echo off" & vbCrLf & "sqlcmd -E -S """ & svrName.Replace("""", "") & """ -d """ & dbName.Replace("""", "") & """ -i """ & SqlFile.Replace("""", "") & """" & vbCrLf)
+
+                SR1.Close()
+                Process.Start(Path)
+
+            Catch ex As Exception
+
+            End Try
+
+        End If
+    End Sub
+    Private Sub CloseFolder()
+        Dim Dir1 As String = Directory.GetCurrentDirectory()
+
+        Dim objShell = CreateObject("shell.application")
+
+        '////// Loop throughout all explorer windows
+        For Each windows In objShell.Windows
+
+            If windows.document.folder.self.Path = Dir1 Then
+                windows.Quit()
+            End If
+        Next
+
+    End Sub
+
+End Class

@@ -1,0 +1,3 @@
+Public Class UpdateDataBase
+
+End Class
