@@ -9,18 +9,18 @@ Public Class Account
     ''' without conversion.
     ''' </summary>
     Public Shared Function DeletPurchaseTrans(ByVal PurchaseNo) As Object
-        Return (POSDataAccess.AccountDataAccess.DeletPurchaseTrans(PurchaseNo))
+        Return (POSDataAccess.AccountDataAccess.DeletPurchaseTrans(PurchaseNo, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID))
     End Function
     Public Shared Function InsertPurchaseTrans(ByVal PurchaseNo As Integer, ByVal Vono As Integer, ByVal VtP As Integer) As Integer
-        Return (POSDataAccess.AccountDataAccess.InsertPurchaseTrans(PurchaseNo, Vono, VtP))
+        Return (POSDataAccess.AccountDataAccess.InsertPurchaseTrans(PurchaseNo, Vono, VtP, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID))
     End Function
     Public Shared Function GetPurchaseTrans(ByVal PurchaseNo) As DataTable
-        Return (POSDataAccess.AccountDataAccess.GetPurchaseTrans(PurchaseNo))
+        Return (POSDataAccess.AccountDataAccess.GetPurchaseTrans(PurchaseNo, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID))
     End Function
 
 
     Public Shared Function GetVt() As DataTable
-        Return (POSDataAccess.AccountDataAccess.GetVt)
+        Return (POSDataAccess.AccountDataAccess.GetVt(PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID))
     End Function
 
 
@@ -37,13 +37,13 @@ Public Class Account
     End Function
 
     Public Shared Function GetTotalReturninvoice(ByVal Sell_Date As DateTime, ByVal InvoiceNo As Integer) As DataTable
-        Return POSDataAccess.AccountDataAccess.GetTotalReturninvoice(Sell_Date, InvoiceNo)
+        Return POSDataAccess.AccountDataAccess.GetTotalReturninvoice(Sell_Date, InvoiceNo, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function GetMaxInvoicenoTransAction() As DataTable
         Return POSDataAccess.AccountDataAccess.GetMaxInvoicenoTrans
     End Function
     Public Shared Function GetAllSettingAccount() As DataSet
-        Return (POSDataAccess.AccountDataAccess.GetAllSettingAccount)
+        Return (POSDataAccess.AccountDataAccess.GetAllSettingAccount(PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID))
     End Function
     ''' <summary>
     ''' With no As clause, the return type is Object.
@@ -79,24 +79,24 @@ Public Class Account
     ''' </summary>
     Public Shared Function InsertInTranDayDebitInv(ByVal TranNumber, ByVal AccountDetailNODebit, ByVal AccountDetailNOInv, ByVal AccountDetailNOTax, ByVal Debt, ByVal CreditInv, ByVal CreditTax, ByVal Subject, ByVal VoutcherTypeNo, ByVal Vo_no) As Integer
         Dim d As POSDataAccess.AccountDataAccess = New POSDataAccess.AccountDataAccess
-        Return d.InsertInTranDayDebitInv(TranNumber, AccountDetailNODebit, AccountDetailNOInv, AccountDetailNOTax, Debt, CreditInv, CreditTax, Subject, VoutcherTypeNo, Vo_no)
+        Return d.InsertInTranDayDebitInv(TranNumber, AccountDetailNODebit, AccountDetailNOInv, AccountDetailNOTax, Debt, CreditInv, CreditTax, Subject, VoutcherTypeNo, Vo_no, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function InsertInTranDayCreditVou(ByVal TranNumber, ByVal AccountDetailNOCredit, ByVal AccountDetailNOVou, ByVal AccountDetailNOTax, ByVal Credit, ByVal DebtVou, ByVal DebtTax, ByVal Subject, ByVal VoutcherTypeNo, ByVal Vo_no) As Integer
         Dim d As POSDataAccess.AccountDataAccess = New POSDataAccess.AccountDataAccess
         ' This reuses the debit-invoice routine, which takes arguments by position. The credit
         ' account and amount go in the debit slots, and the voucher account and its amounts go in
         ' the invoice slots.
-        Return d.InsertInTranDayDebitInv(TranNumber, AccountDetailNOCredit, AccountDetailNOVou, AccountDetailNOTax, Credit, DebtVou, DebtTax, Subject, VoutcherTypeNo, Vo_no)
+        Return d.InsertInTranDayDebitInv(TranNumber, AccountDetailNOCredit, AccountDetailNOVou, AccountDetailNOTax, Credit, DebtVou, DebtTax, Subject, VoutcherTypeNo, Vo_no, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function GetTotalinvoice(ByVal Sell_Date As DateTime, ByVal InvoiceNo As Integer) As DataTable
-        Return POSDataAccess.AccountDataAccess.GetTotalinvoice(Sell_Date, InvoiceNo)
+        Return POSDataAccess.AccountDataAccess.GetTotalinvoice(Sell_Date, InvoiceNo, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function GetMaxVo(ByVal VoutcherTypeNo As Integer) As Integer
-        Return POSDataAccess.AccountDataAccess.GetMaxVo(VoutcherTypeNo)
+        Return POSDataAccess.AccountDataAccess.GetMaxVo(VoutcherTypeNo, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     Public Shared Function GetMaxVodate() As DateTime
-        Return POSDataAccess.AccountDataAccess.GetMaxVodate()
+        Return POSDataAccess.AccountDataAccess.GetMaxVodate(PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     ''' <summary>
@@ -106,10 +106,10 @@ Public Class Account
         Return POSDataAccess.AccountDataAccess.TestConn()
     End Function
     Public Shared Function InsertIAction(ByVal Vo_no, ByVal Vo_Date, ByVal vo_Type, ByVal Total) As Integer
-        Return POSDataAccess.AccountDataAccess.InsertIAction(Vo_no, Vo_Date, vo_Type, Total)
+        Return POSDataAccess.AccountDataAccess.InsertIAction(Vo_no, Vo_Date, vo_Type, Total, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function GetMaxTranDay() As DateTime
-        Return POSDataAccess.AccountDataAccess.GetMaxTranDay
+        Return POSDataAccess.AccountDataAccess.GetMaxTranDay(PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function GetSetting(ByVal BranchNo As Integer) As DataTable
         Return POSDataAccess.AccountDataAccess.GetSetting(BranchNo)

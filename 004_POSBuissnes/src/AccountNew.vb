@@ -45,12 +45,12 @@ Public Class AccountNew
 
     Public Shared Function DeleteAccount(Vono As Object, VoutcherTypeNo As Object) As Integer
 
-        Return POSDataAccess.AccountNewData.DeleteAccount(Vono, VoutcherTypeNo)
+        Return POSDataAccess.AccountNewData.DeleteAccount(Vono, VoutcherTypeNo, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
 
     Public Shared Function GetVono(VoucherTypeID As Object) As Integer
-        Return POSDataAccess.AccountNewData.GetVono(VoucherTypeID)
+        Return POSDataAccess.AccountNewData.GetVono(VoucherTypeID, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function InsertAccount(ByVal Vo_date As Date, Optional TranNumber As Integer = 0, Optional AccountDetailNO As String = "", Optional VoutcherTypeNo As Integer = 0, Optional Vo_no As Integer = 0, Optional Debt As Double = 0.0, Optional Credit As Double = 0.0, Optional C_Debt As Double = 0.0, Optional C_Credit As Double = 0.0, Optional Subject As String = "", Optional CostCenter As Integer = 0, Optional TranType As Integer = 0, Optional SalesMan As Integer = 0, Optional Fix As Integer = 0, Optional cname As String = "", Optional Month As Integer = 1, Optional Year As Integer = 1, Optional FixMonth As Integer = 0, Optional CConverter As Integer = 0, Optional CurrancyID As Integer = 0, Optional TranStatusID As Integer = 0, Optional UserTypeID As Integer = 0, Optional CompanyID As Integer = 0, Optional Fname1 As String = "", Optional Fname2 As String = "", Optional First As Boolean = False, Optional last As Boolean = False, Optional UserName As String = "") As Integer
         Return POSDataAccess.AccountNewData.InsertAccount(Vo_date, TranNumber, AccountDetailNO, VoutcherTypeNo, Vo_no, Debt, Credit, C_Debt, C_Credit, Subject, CostCenter, TranType, SalesMan, Fix, cname, Month, Year, FixMonth, CConverter, CurrancyID, TranStatusID, UserTypeID, CompanyID, Fname1, Fname2, First, last, UserName)

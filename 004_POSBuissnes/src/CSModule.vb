@@ -51,7 +51,7 @@ Module CSModule
 
         Get
             Try
-                Dim dt As DataTable = SelectPointsNoByComputerName(GetComputerName)
+                Dim dt As DataTable = SelectPointsNoByComputerName(GetComputerName, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
                 ' With no matching row the getter returns Nothing. Only an exception returns an
                 ' empty string.
                 If dt.Rows.Count > 0 Then

@@ -39,27 +39,27 @@ Public Class Cities
     ''' this method.
     ''' </summary>
     Public Function SaveCities()
-        Return CitiesData.AddCities(_CitiesID, _CitiesAName, _CitiesEName)
+        Return CitiesData.AddCities(_CitiesID, _CitiesAName, _CitiesEName, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     Public Shared Function ModifyCities(ByVal CitiesID As Integer, ByVal CitiesAName As String, ByVal CitiesEName As String)
-        Return CitiesData.UpdateCities(CitiesID, CitiesAName, CitiesEName)
+        Return CitiesData.UpdateCities(CitiesID, CitiesAName, CitiesEName, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     Public Shared Function RemoveCities(ByVal CitiesID As Integer)
-        Return CitiesData.DeleteCities(CitiesID)
+        Return CitiesData.DeleteCities(CitiesID, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     Public Shared Function GetAll_CitiesInformations() As DataSet
-        Return CitiesData.SelectAll_CitiesInformations()
+        Return CitiesData.SelectAll_CitiesInformations(PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     Public Shared Function GetCitiesInformations_ByID(CitiesID As Integer) As DataSet
-        Return CitiesData.SelectCitiesInformations_ByID(CitiesID)
+        Return CitiesData.SelectCitiesInformations_ByID(CitiesID, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     Public Shared Function GetLastSrl_Cities() As Integer
-        Return CitiesData.SelectLastSrl_Cities()
+        Return CitiesData.SelectLastSrl_Cities(PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
 End Class

@@ -475,10 +475,10 @@ Public Class Customer
         Return CustomerData.GetTotalPoints(PointCardNo)
     End Function
     Public Shared Function Get_CustomerTransactionInfo(ByVal PointCardNo As String, ByVal CustNo As String) As DataTable
-        Return CustomerData.Get_CustomerTransactionInfo(PointCardNo, CustNo)
+        Return CustomerData.Get_CustomerTransactionInfo(PointCardNo, CustNo, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function IsCustomerHasAutoSendingSales(ByVal Cust_Id As Integer) As Boolean
-        Return CustomerData.IsCustomerHasAutoSendingSales(Cust_Id)
+        Return CustomerData.IsCustomerHasAutoSendingSales(Cust_Id, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     ''' <summary>
     ''' Returns the data layer's Boolean result.
@@ -678,7 +678,7 @@ Public Class Customer
     ''' </summary>
     Public Shared Function SelectCustByCard(ByVal Card) As DataTable
 
-        Return CustomerData.SelectCustByCard(Card)
+        Return CustomerData.SelectCustByCard(Card, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
 
     End Function
     Public Shared Function SelectCity(ByVal CompID As Integer, ByVal BranchID As Integer) As DataTable
@@ -814,7 +814,7 @@ ByVal RegisterDate As Date, ByVal PointsCard As String, ByVal StartDate As Date,
     ''' StartDate and EndDate are untyped and passed as Object.
     ''' </summary>
     Public Shared Function UpdateMasterAndSlaveCustomerOffer(ByVal StartDate, ByVal EndDate) As Boolean
-        Return CustomerData.UpdateMasterAndSlaveCustomerOffer(StartDate, EndDate)
+        Return CustomerData.UpdateMasterAndSlaveCustomerOffer(StartDate, EndDate, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     ''' <summary>
     ''' Looks the customer up by device IMEI within the company and branch.

@@ -7,7 +7,7 @@ Imports POSDataAccess
 Public Class Expense
     Public Shared Function ReturnExpensesByID(ByVal Exp_ID As Integer)
         ' No return type is declared, so the result is Object and callers must convert it.
-        Return ExpenseData.ReturnExpensesByID(Exp_ID)
+        Return ExpenseData.ReturnExpensesByID(Exp_ID, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
 
@@ -155,7 +155,7 @@ Public Class Expense
     Public Function SaveExpense()
         ' Writes the values captured by the constructor, including ExpID. The caller supplies that
         ' ID, for example from GetLastSrl_Expense.
-        Return ExpenseData.AddExpense(_ExpID, _ExpTypeNo, _ExpValue, _ExpDate, ExpNotes, _PointDeducte, _PointID, _UserNo)
+        Return ExpenseData.AddExpense(_ExpID, _ExpTypeNo, _ExpValue, _ExpDate, ExpNotes, _PointDeducte, _PointID, _UserNo, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     ''' <summary>
@@ -169,7 +169,7 @@ Public Class Expense
     ''' <remarks></remarks>
     Public Shared Function ModifyExpense(ByVal expID As Integer, ByVal expTypeNo As Integer, ByVal expValue As Double, ByVal expDate As Date, ByVal expNotes As String, ByVal PointDeducte As Boolean, ByVal PointID As Integer, ByVal UserNo As Integer)
         ' All eight values are required, because this layer offers no partial update.
-        Return ExpenseData.UpdateExpense(expID, expTypeNo, expValue, expDate, expNotes, PointDeducte, PointID, UserNo)
+        Return ExpenseData.UpdateExpense(expID, expTypeNo, expValue, expDate, expNotes, PointDeducte, PointID, UserNo, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     ''' <summary>
@@ -188,10 +188,10 @@ Public Class Expense
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Shared Function GetAll_ExpenseInformations() As DataTable
-        Return ExpenseData.SelectAll_ExpenseInformations()
+        Return ExpenseData.SelectAll_ExpenseInformations(PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function SelectAllExpenseYear() As DataTable
-        Return ExpenseData.SelectAllExpenseYear()
+        Return ExpenseData.SelectAllExpenseYear(PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     ''' <summary>
     ''' استرجاع معلومات مصروف
@@ -200,7 +200,7 @@ Public Class Expense
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Shared Function GetExpenseInformations(ByVal expID As Integer) As DataTable
-        Return ExpenseData.SelectExpenseInformations(expID)
+        Return ExpenseData.SelectExpenseInformations(expID, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     ''' <summary>
@@ -209,7 +209,7 @@ Public Class Expense
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Shared Function GetLastSrl_Expense() As Integer
-        Return ExpenseData.SelectLastSrl_Expense()
+        Return ExpenseData.SelectLastSrl_Expense(PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     ''' <summary>
     ''' Scoped by branch and company, unlike the other expense queries in this class.
@@ -222,7 +222,7 @@ Public Class Expense
     ''' data layer.
     ''' </summary>
     Public Shared Function GetAll_PointSalesByDate(ByVal FromDate As Date, ByVal ToDate As Date, ByVal POSNo As Integer, ByVal UserNo As Integer)
-        Return ExpenseData.GetAll_PointSalesByDate(FromDate, ToDate, POSNo, UserNo)
+        Return ExpenseData.GetAll_PointSalesByDate(FromDate, ToDate, POSNo, UserNo, PrintCrystalReport.r_BranchID, PrintCrystalReport.r_CompID)
     End Function
     ''' <summary>
     ''' CS is passed on unchanged, together with the date range and POS number.

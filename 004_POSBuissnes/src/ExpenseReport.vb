@@ -19,7 +19,7 @@ Public Class ExpenseReport
     Public Shared Function dtAllExpenseReport(ByVal StartDate, ByVal EndDate, _
                                                 ByVal StarTime, ByVal EndTime, ByVal PointNumber, ByVal ExpenseTypeID, ByVal MinValue, ByVal MaxValue) As DataTable
         ' Dates and times arrive as four separate values, and the data layer combines them.
-        Return POSDataAccess.ExpenseReportData.dtAllExpenseReport(StartDate, EndDate, StarTime, EndTime, PointNumber, ExpenseTypeID, MinValue, MaxValue)
+        Return POSDataAccess.ExpenseReportData.dtAllExpenseReport(StartDate, EndDate, StarTime, EndTime, PointNumber, ExpenseTypeID, MinValue, MaxValue, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     ''' <summary>
@@ -36,7 +36,7 @@ Public Class ExpenseReport
     Public Shared Function Get_VlaueOfExpense(ByVal StartDate, ByVal EndDate, _
               ByVal StarTime, ByVal EndTime, ByVal PointNumber, ByVal cmbExpenseType) As DataTable
         ' cmbExpenseType is passed as given, whatever value the caller reads from its list.
-        Return ExpenseReportData.Get_VlaueOfExpense(StartDate, EndDate, StarTime, EndTime, PointNumber, cmbExpenseType)
+        Return ExpenseReportData.Get_VlaueOfExpense(StartDate, EndDate, StarTime, EndTime, PointNumber, cmbExpenseType, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
 

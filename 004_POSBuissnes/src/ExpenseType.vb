@@ -43,20 +43,20 @@ Public Class ExpenseType
 
     Public Function SaveExpenseType(ByVal ExpType_ID As Integer, ByVal ExpTypeADesc As String, ByVal ExpTypeEDesc As String, ByVal ExpType_Activate As Boolean)
         ' Uses its arguments, not the values held by this instance.
-        Return ExpenseTypeData.AddExpenseType(ExpType_ID, ExpTypeADesc, ExpTypeEDesc, ExpType_Activate)
+        Return ExpenseTypeData.AddExpenseType(ExpType_ID, ExpTypeADesc, ExpTypeEDesc, ExpType_Activate, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     Public Shared Function ModifyExpenseType(ByVal expTypeID As Integer, ByVal expTypeAName As String, ByVal expTypeEName As String, ByVal ExpType_Activate As Boolean)
-        Return ExpenseTypeData.UpdateExpenseType(expTypeID, expTypeAName, expTypeEName, ExpType_Activate)
+        Return ExpenseTypeData.UpdateExpenseType(expTypeID, expTypeAName, expTypeEName, ExpType_Activate, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
 
     Public Shared Function RemoveExpenseType(ByVal expTypeID As Integer)
-        Return ExpenseTypeData.DeleteExpenseType(expTypeID)
+        Return ExpenseTypeData.DeleteExpenseType(expTypeID, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     Public Shared Function GetAll_ExpenseTypeInformations() As DataTable
-        Return ExpenseTypeData.SelectAll_ExpenseTypeInformations()
+        Return ExpenseTypeData.SelectAll_ExpenseTypeInformations(PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     ''' <summary>
     ''' استرجاع جميع القيم لانواع المصاريف
@@ -65,19 +65,19 @@ Public Class ExpenseType
     ''' <remarks></remarks>
     Public Shared Function SelectAllActive_ExpenseTypeInformations() As DataTable
         ' Returns only active types, while GetAll_ExpenseTypeInformations returns all of them.
-        Return POSDataAccess.ExpenseTypeData.SelectAllActive_ExpenseTypeInformations()
+        Return POSDataAccess.ExpenseTypeData.SelectAllActive_ExpenseTypeInformations(PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     Public Shared Function GetExpenseTypeInformations_ByID(ByVal expTypeID As Integer) As DataTable
-        Return ExpenseTypeData.SelectExpenseTypeInformations_ByID(expTypeID)
+        Return ExpenseTypeData.SelectExpenseTypeInformations_ByID(expTypeID, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     Public Shared Function GetLastSrl_ExpenseType() As Integer
-        Return ExpenseTypeData.SelectLastSrl_ExpenseType()
+        Return ExpenseTypeData.SelectLastSrl_ExpenseType(PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     Public Shared Function CheckChild(ByVal ExpenseID As Integer) As Integer
         ' The Integer is returned exactly as the data layer gives it.
-        Return ExpenseTypeData.CheckExpenseChild(ExpenseID)
+        Return ExpenseTypeData.CheckExpenseChild(ExpenseID, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 End Class

@@ -249,7 +249,7 @@ Public Class GiftVoucher
     Public Function AddNew_GiftVoucher(ByVal Gift_ID As Integer, ByVal Gift_Barcode As String, ByVal Owner As String, ByVal Phone_No As String, ByVal Gift_Value As Double, Create_Date As Date, Cashier_Name As String, TaxFree_No As String, ByVal Scan_Path As String, ByVal Customer_No As String, Payment_Type_No As Integer, Cheque_No As String)
         ' Every field must be supplied as an argument, because the properties of this object are
         ' not used. No return type is declared, so the result comes back as Object.
-        Return GiftVoucherData.AddNew_GiftVoucher(Gift_ID, Gift_Barcode, Owner, Phone_No, Gift_Value, Create_Date, Cashier_Name, TaxFree_No, Scan_Path, Customer_No, Payment_Type_No, Cheque_No)
+        Return GiftVoucherData.AddNew_GiftVoucher(Gift_ID, Gift_Barcode, Owner, Phone_No, Gift_Value, Create_Date, Cashier_Name, TaxFree_No, Scan_Path, Customer_No, Payment_Type_No, Cheque_No, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
 
     End Function
 

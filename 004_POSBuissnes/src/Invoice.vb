@@ -488,10 +488,10 @@ Public Class Invoice
         Return InvoiceDataAcces.GetInformationInvoiceForLScreenFromSlaveInvoice(Inv_Id)
     End Function
     Public Shared Function GetInvoiceMasterInformationByInvNO(ByVal InvNo As Integer) As System.Data.DataTable
-        Return InvoiceDataAcces.GetInvoiceMasterInformationByInvNO(InvNo)
+        Return InvoiceDataAcces.GetInvoiceMasterInformationByInvNO(InvNo, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function GetInvoiceSlaveInformationByInvNO(ByVal InvNo As Integer) As DataTable
-        Return InvoiceDataAcces.GetInvoiceSlaveInformationByInvNO(InvNo)
+        Return InvoiceDataAcces.GetInvoiceSlaveInformationByInvNO(InvNo, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function Update_QRAfterTransferInvoiceNewToTax(qrBytes, InvoiceNo) As Boolean
         Return InvoiceDataAcces.Update_QRAfterTransferInvoiceNewToTax(qrBytes, InvoiceNo)
@@ -1127,7 +1127,7 @@ Public Class Invoice
     '===================Get All data by PK================================================================
     Public Function Get_SlaveTable(bSysIsAutoRepair) As DataTable
         Dim oInvoice As New InvoiceDataAcces
-        Return oInvoice.Get_SlaveTable(iTable_No, bSysIsAutoRepair)
+        Return oInvoice.Get_SlaveTable(iTable_No, bSysIsAutoRepair, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     Public Function Get_DispatchDriversByStatus(ByVal Status) As DataTable
@@ -1162,7 +1162,7 @@ Public Class Invoice
                             ByVal Sub_Cat_ID As Integer, ByVal CompId As Integer, ByVal BranchID As Integer)
         ' These outputs describe the newest invoice for CompId and BranchID, not a chosen number.
         ' This must run after the save and before another invoice is saved on that branch.
-        OrderNumber = oInvoiceDataAcces.Get_OrderNumber()
+        OrderNumber = oInvoiceDataAcces.Get_OrderNumber(CompId, BranchID)
         InvoiceNumber = InvoiceDataAcces.GetMaxInvoice(CompId, BranchID)
         dtAllAnformationAboutTheInvoice = SalesReportMakerDataAcces.dtGetSlaveInvInformation(InvoiceNumber, "Select All", " ",
                                                                                                       False, PosNo, "", "", Sub_Cat_ID, 0)
@@ -1194,7 +1194,7 @@ Public Class Invoice
     End Function
 
     Public Shared Function Get_SlaveInvoice(InvoiceNo As Integer, point_No As Integer) As DataTable
-        Return InvoiceDataAcces.Get_SlaveInvoice(InvoiceNo, point_No)
+        Return InvoiceDataAcces.Get_SlaveInvoice(InvoiceNo, point_No, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function UserOfInvoice(InvoiceNo As Integer) As DataTable
         Return InvoiceDataAcces.UserOfInvoice(InvoiceNo)
@@ -1215,7 +1215,7 @@ Public Class Invoice
         Return InvoiceDataAcces.InsertPointCounter(CountPoint, PointCardNo)
     End Function
     Public Shared Function GetInvoiceInformation(ByVal InvoiceNo As Integer, SalePriceType As Integer, ByVal WithTax As Boolean) As DataTable
-        Return InvoiceDataAcces.GetInvoiceInformation(InvoiceNo, SalePriceType, WithTax)
+        Return InvoiceDataAcces.GetInvoiceInformation(InvoiceNo, SalePriceType, WithTax, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function GetMaxOrderNo(ByVal TableNo As Integer) As Integer
         Return InvoiceDataAcces.GetMaxOrderNo(TableNo)
@@ -1352,11 +1352,11 @@ Public Class Invoice
     End Function
 
     Friend Shared Function GetInvoiceMasterReturnInformationByInvNO(invoiceNo As Integer) As DataTable
-        Return InvoiceDataAcces.GetInvoiceMasterReturnInformationByInvNO(invoiceNo)
+        Return InvoiceDataAcces.GetInvoiceMasterReturnInformationByInvNO(invoiceNo, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     Friend Shared Function GetInvoiceSlaveReturnInformationByInvNO(invoiceNo As Integer) As DataTable
-        Return InvoiceDataAcces.GetInvoiceSlaveReturnInformationByInvNO(invoiceNo)
+        Return InvoiceDataAcces.GetInvoiceSlaveReturnInformationByInvNO(invoiceNo, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
 End Class

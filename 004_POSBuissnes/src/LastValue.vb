@@ -52,19 +52,19 @@ Public Class LastValue
     End Sub
 
     Public Function SaveLastValues() As Integer
-        Return SetLastValues(_StoreID, _MainCatID, _SubCatID, _TaxVal, _UnitID)
+        Return SetLastValues(_StoreID, _MainCatID, _SubCatID, _TaxVal, _UnitID, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     ''' <summary>
     ''' Takes every value as an argument and reads no instance fields.
     ''' </summary>
     Public Shared Function ModifyLastValues(StoreNo As Integer, maincatNo As Integer, subcatNo As Integer, taxValue As Double, unitNo As Integer) As Object
-        ModifyLastValues = UpdateValues(StoreNo, maincatNo, subcatNo, taxValue, unitNo)
+        ModifyLastValues = UpdateValues(StoreNo, maincatNo, subcatNo, taxValue, unitNo, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
 
     Public Shared Function GetLastValues() As DataSet
-        Return POSDataAccess.LastValuesData.GetValues()
+        Return POSDataAccess.LastValuesData.GetValues(PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
 End Class

@@ -33,7 +33,7 @@ Public Class MasterStaffMeals
 
         ' Stock is reduced for every row before the master number is taken or any voucher record
         ' is written.
-        BArchData.ReducingQuantityOfProduct(dtInformation, iBranch_No)
+        BArchData.ReducingQuantityOfProduct(dtInformation, iBranch_No, PrintCrystalReport.r_BranchID, PrintCrystalReport.r_CompID)
         ' The new number is the highest one found for UserID plus one. For example, 41 becomes 42.
         Dim Master_No As Integer = GetMaxMaster_NoForMS(UserID)
         Master_No = Master_No + 1

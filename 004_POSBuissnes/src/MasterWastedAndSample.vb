@@ -425,7 +425,7 @@ Public Class MasterWastedAndSample
         Dim BArchData = New POSDataAccess.ChangeQuantityDataAcces
 
         ' Stock is reduced for all rows before the voucher number is taken.
-        BArchData.ReducingQuantityOfProduct(dtInformation, iBranch_No)
+        BArchData.ReducingQuantityOfProduct(dtInformation, iBranch_No, PrintCrystalReport.r_BranchID, PrintCrystalReport.r_CompID)
         ' The next number is the highest one for this MaterType plus one. For example, 17 becomes
         ' 18.
         Dim Master_No As Integer = GetMaxMaster_NoForWS(MaterType)

@@ -50,7 +50,7 @@ Public Class Offer
     ''' scoped by company and branch.
     ''' </summary>
     Public Shared Function SelectOfferForItem(ItemNo As String)
-        SelectOfferForItem = POSDataAccess.OfferDetailsData.SelectOfferForItem(ItemNo)
+        SelectOfferForItem = POSDataAccess.OfferDetailsData.SelectOfferForItem(ItemNo, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     ''' <summary>

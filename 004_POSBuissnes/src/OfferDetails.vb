@@ -12,19 +12,19 @@ Public Class OfferDetails
     ''' required is an Integer, not a Boolean, and is passed on unchanged.
     ''' </summary>
     Public Function OfferInsertConditions(Offer_No As Integer, Condition_No As Integer, Condition_Descreption As String, required As Integer, Condition_Order As Integer)
-        Return _OfferDetailsData.Offer_Insert_Conditions(Offer_No, Condition_No, Condition_Descreption, required, Condition_Order)
+        Return _OfferDetailsData.Offer_Insert_Conditions(Offer_No, Condition_No, Condition_Descreption, required, Condition_Order, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
 
     End Function
     Public Function OfferUpdateConditions(Offer_No As Integer, Condition_No As Integer, Condition_Descreption As String, required As Integer, Condition_Order As Integer)
-        Return _OfferDetailsData.Offer_Update_Conditions(Offer_No, Condition_No, Condition_Descreption, required, Condition_Order)
+        Return _OfferDetailsData.Offer_Update_Conditions(Offer_No, Condition_No, Condition_Descreption, required, Condition_Order, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
 
     End Function
     Public Function selectOfferConditions_ByCondition_No(Condition_No As Integer, CompanyIncludeTax As Boolean, SalePriceType As Integer)
-        Return _OfferDetailsData.selectOfferConditions_ByCondition_No(Condition_No, CompanyIncludeTax, SalePriceType)
+        Return _OfferDetailsData.selectOfferConditions_ByCondition_No(Condition_No, CompanyIncludeTax, SalePriceType, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
 
     End Function
     Public Function selectOfferConditions_ByOffer_No(Offer_No As Integer)
-        Return _OfferDetailsData.selectOfferConditions_ByOffer_No(Offer_No)
+        Return _OfferDetailsData.selectOfferConditions_ByOffer_No(Offer_No, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
 
     End Function
 
@@ -33,19 +33,19 @@ Public Class OfferDetails
     ''' not call it.
     ''' </summary>
     Public Function OfferDeleteCondition(Condition_No As Integer)
-        Return _OfferDetailsData.Offer_Delete_Condition(Condition_No)
+        Return _OfferDetailsData.Offer_Delete_Condition(Condition_No, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
 
     End Function
     Public Function OfferInsertConditionItems(Offer_No As Integer, Condition_No As Integer, P_Barcode As String, Qty As Double, Price As Double, Offer_Qty_Mode As Integer, AllowShowAllProducts As Boolean)
-        Return _OfferDetailsData.Offer_Insert_Condition_Items(Offer_No, Condition_No, P_Barcode, Qty, Price, Offer_Qty_Mode, AllowShowAllProducts)
+        Return _OfferDetailsData.Offer_Insert_Condition_Items(Offer_No, Condition_No, P_Barcode, Qty, Price, Offer_Qty_Mode, AllowShowAllProducts, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
 
     End Function
     Public Function OfferUpdateConditionsItems(Offer_No As Integer, Condition_No As Integer, P_Barcode As String, Qty As Double, Price As Double, Offer_Qty_Mode As Integer, AllowShowAllProducts As Boolean)
-        Return _OfferDetailsData.Offer_Update_Conditions_Items(Offer_No, Condition_No, P_Barcode, Qty, Price, Offer_Qty_Mode, AllowShowAllProducts)
+        Return _OfferDetailsData.Offer_Update_Conditions_Items(Offer_No, Condition_No, P_Barcode, Qty, Price, Offer_Qty_Mode, AllowShowAllProducts, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
 
     End Function
     Public Function Offer_Delete_Condition_Items(Condition_No As Integer)
-        Return _OfferDetailsData.Offer_Delete_Condition_Items(Condition_No)
+        Return _OfferDetailsData.Offer_Delete_Condition_Items(Condition_No, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
 
     End Function
 
@@ -56,7 +56,7 @@ Public Class OfferDetails
     ''' </summary>
     Public Function OfferInsertGiftQty(Offer_No As Integer, P_Barcode_Gift As String, Qty_Gift As Double, Price_Gift As Double, Gift_ModePrice As Integer, Total_Offer_Price As Double, Offer_Discount_Per As Double, Gift_On_Price As Boolean, Gift_On_Qty As Boolean,
                                        SeclecedItem As Boolean, SameItem As Boolean, CustomerChoose As Boolean, SameItemDiscount As String)
-        Return _OfferDetailsData.Offer_Insert_Gift_Qty(Offer_No, P_Barcode_Gift, Qty_Gift, Price_Gift, Gift_ModePrice, Total_Offer_Price, Offer_Discount_Per, Gift_On_Price, Gift_On_Qty, SeclecedItem, SameItem, CustomerChoose, SameItemDiscount)
+        Return _OfferDetailsData.Offer_Insert_Gift_Qty(Offer_No, P_Barcode_Gift, Qty_Gift, Price_Gift, Gift_ModePrice, Total_Offer_Price, Offer_Discount_Per, Gift_On_Price, Gift_On_Qty, SeclecedItem, SameItem, CustomerChoose, SameItemDiscount, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
 
     End Function
     ''' <summary>
@@ -64,24 +64,24 @@ Public Class OfferDetails
     ''' be set through the insert.
     ''' </summary>
     Public Function OfferUpdateGiftQty(Offer_No As Integer, P_Barcode_Gift As String, Qty_Gift As Double, Price_Gift As Double, Gift_ModePrice As Integer, Total_Offer_Price As Double, Offer_Discount_Per As Double, Gift_On_Price As Boolean, Gift_On_Qty As Boolean)
-        Return _OfferDetailsData.Offer_Update_Gift_Qty(Offer_No, P_Barcode_Gift, Qty_Gift, Price_Gift, Gift_ModePrice, Total_Offer_Price, Offer_Discount_Per, Gift_On_Price, Gift_On_Qty)
+        Return _OfferDetailsData.Offer_Update_Gift_Qty(Offer_No, P_Barcode_Gift, Qty_Gift, Price_Gift, Gift_ModePrice, Total_Offer_Price, Offer_Discount_Per, Gift_On_Price, Gift_On_Qty, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
 
     End Function
 
     Public Function OfferDeleteGiftQty(Offer_No As Integer)
-        Return _OfferDetailsData.Offer_Delete__Gift_Qty(Offer_No)
+        Return _OfferDetailsData.Offer_Delete__Gift_Qty(Offer_No, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
 
     End Function
     ''' <summary>
     ''' Takes no offer, company or branch argument.
     ''' </summary>
     Public Function GetMaxConditionNo() As Integer
-        Return _OfferDetailsData.GetMaxConditionNo()
+        Return _OfferDetailsData.GetMaxConditionNo(PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
 
     End Function
 
     Public Function selectProduct(CompanyIncludeTax As Boolean, SalePriceType As Integer) As DataTable
-        Return _OfferDetailsData.selectProduct(CompanyIncludeTax, SalePriceType)
+        Return _OfferDetailsData.selectProduct(CompanyIncludeTax, SalePriceType, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
 
     End Function
 
@@ -89,7 +89,7 @@ Public Class OfferDetails
     ''' Takes no company or branch argument, unlike SelectAllProductInformations_ByID.
     ''' </summary>
     Public Function GetAllSubCategoryInformations() As DataTable
-        Return _OfferDetailsData.SelectAllSubCategoryInformations()
+        Return _OfferDetailsData.SelectAllSubCategoryInformations(PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
 
@@ -101,11 +101,11 @@ Public Class OfferDetails
 
     End Function
     Public Function selectProductByBarcod(Barcod As String, CompanyIncludeTax As Boolean, SalePriceType As Integer) As DataTable
-        Return _OfferDetailsData.selectProductByBarcod(Barcod, CompanyIncludeTax, SalePriceType)
+        Return _OfferDetailsData.selectProductByBarcod(Barcod, CompanyIncludeTax, SalePriceType, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
 
     End Function
     Public Function selectOfferCondition_Items_ByOfferNo(Offer_No As Integer) As DataTable
-        Return _OfferDetailsData.selectOfferCondition_Items_ByOfferNo(Offer_No)
+        Return _OfferDetailsData.selectOfferCondition_Items_ByOfferNo(Offer_No, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
 
     End Function
     ''' <summary>
@@ -113,11 +113,11 @@ Public Class OfferDetails
     ''' Offer_Delete_Condition_ItemsByOfferNo, which this method does not call.
     ''' </summary>
     Public Function Offer_Delete_ConditionByOfferNo(Offer_No As Integer)
-        Return _OfferDetailsData.Offer_Delete_ConditionByOfferNo(Offer_No)
+        Return _OfferDetailsData.Offer_Delete_ConditionByOfferNo(Offer_No, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
 
     End Function
     Public Function Offer_Delete_Condition_ItemsByOfferNo(Offer_No As Integer)
-        Return _OfferDetailsData.Offer_Delete_Condition_ItemsByOfferNo(Offer_No)
+        Return _OfferDetailsData.Offer_Delete_Condition_ItemsByOfferNo(Offer_No, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
 
     End Function
 

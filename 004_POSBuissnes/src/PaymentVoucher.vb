@@ -82,11 +82,11 @@ Public Class PaymentVoucher
     ''' no matching property on this class.
     ''' </summary>
     Public Shared Function AddPymntVouch(ByVal PymntVouchID As Integer, ByVal PymntVouchDate As DateTime, ByVal PaidTo As Integer, ByVal PymntVouchVal As Double, ByVal Statment As String, ByVal PymntVouchType As Integer, ByVal BankNo As Integer, ByVal BankBrchNo As Integer, ByVal CheckNo As String, ByVal CheckDate As Date, ByVal Deposite As Boolean, ByVal FirstUser As Boolean, ByVal visibility As Boolean, ByVal Pymnt_Time As DateTime, ByVal UserName As Integer)
-        Return PaymentVoucherData.AddPymntVouch(PymntVouchID, PymntVouchDate, PaidTo, PymntVouchVal, Statment, PymntVouchType, BankNo, BankBrchNo, CheckNo, CheckDate, Deposite, FirstUser, visibility, Pymnt_Time, UserName)
+        Return PaymentVoucherData.AddPymntVouch(PymntVouchID, PymntVouchDate, PaidTo, PymntVouchVal, Statment, PymntVouchType, BankNo, BankBrchNo, CheckNo, CheckDate, Deposite, FirstUser, visibility, Pymnt_Time, UserName, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     Public Shared Function GetAll_PaymentVoucherInformations(ByVal IsExternalSupplier As Boolean) As DataTable
-        Return PaymentVoucherData.SelectAll_PymntVouchInformations(IsExternalSupplier)
+        Return PaymentVoucherData.SelectAll_PymntVouchInformations(IsExternalSupplier, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     Public Shared Function SelectAllPaymentVoucherYear(ByVal IsExternalSupplier As Boolean) As DataTable
@@ -94,7 +94,7 @@ Public Class PaymentVoucher
     End Function
 
     Public Shared Function GetPaymentVoucherInformations_ByID(ByVal PymntVouchID As Integer) As DataTable
-        Return PaymentVoucherData.SelectPymntVouchInformations_ByID(PymntVouchID)
+        Return PaymentVoucherData.SelectPymntVouchInformations_ByID(PymntVouchID, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     ''' <summary>
@@ -102,7 +102,7 @@ Public Class PaymentVoucher
     ''' layer's value as returned.
     ''' </summary>
     Public Shared Function GetLastSrl_PaymentVoucher(ByVal IsEternalSupplier As Boolean) As Integer
-        Return PaymentVoucherData.SelectLastSrl_PymntVouch(IsEternalSupplier)
+        Return PaymentVoucherData.SelectLastSrl_PymntVouch(IsEternalSupplier, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     ''' <summary>
@@ -114,7 +114,7 @@ Public Class PaymentVoucher
     End Function
 
     Public Shared Function DtRecVouchByDate(ByVal IsExternalSupplier As Boolean) As DataTable
-        Return PaymentVoucherData.DtRecVouchByDate(IsExternalSupplier)
+        Return PaymentVoucherData.DtRecVouchByDate(IsExternalSupplier, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     ''' <summary>
@@ -122,7 +122,7 @@ Public Class PaymentVoucher
     ''' be one the data layer accepts.
     ''' </summary>
     Public Shared Function ReturnPaymentCreditInformation(ByVal Driver As Integer, ByVal SDate As String, ByVal EDate As String, ByVal IsExternalSupplier As Boolean)
-        Return PaymentVoucherData.ReturnPaymentCreditInformation(Driver, SDate, EDate, IsExternalSupplier)
+        Return PaymentVoucherData.ReturnPaymentCreditInformation(Driver, SDate, EDate, IsExternalSupplier, PrintCrystalReport.r_BranchID)
     End Function
 
     ''' <summary>
@@ -138,7 +138,7 @@ Public Class PaymentVoucher
     ''' may follow ToDate.
     ''' </summary>
     Public Shared Function ReturnPaymentInformation(ByVal Supplier As Integer, ByVal FromDate As String, ByVal ToDate As String, ByVal IsExternalSupplier As Boolean)
-        Return PaymentVoucherData.ReturnPaymentInformation(Supplier, FromDate, ToDate, IsExternalSupplier)
+        Return PaymentVoucherData.ReturnPaymentInformation(Supplier, FromDate, ToDate, IsExternalSupplier, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     ''' <summary>
@@ -146,7 +146,7 @@ Public Class PaymentVoucher
     ''' before doing arithmetic.
     ''' </summary>
     Public Shared Function ReturnTotalPaymentVoucher(ByVal Driver As Integer, ByVal SDate As Date, ByVal EDate As Date, ByVal IsExternalSupplier As Boolean)
-        Return PaymentVoucherData.ReturnTotalPaymentVoucher(Driver, SDate, EDate, IsExternalSupplier)
+        Return PaymentVoucherData.ReturnTotalPaymentVoucher(Driver, SDate, EDate, IsExternalSupplier, PrintCrystalReport.r_BranchID)
     End Function
 
     Public Shared Function ReturnTotalDeposite(ByVal Supplier As Integer)
@@ -154,7 +154,7 @@ Public Class PaymentVoucher
     End Function
 
     Public Shared Function ReturnPaymentTotalDepositeByDate(ByVal Supplier As Integer, ByVal SDate As Date, ByVal EDate As Date, ByVal IsExternalSupplier As Boolean)
-        Return PaymentVoucherData.ReturnPaymentTotalDepositeByDate(Supplier, SDate, EDate, IsExternalSupplier)
+        Return PaymentVoucherData.ReturnPaymentTotalDepositeByDate(Supplier, SDate, EDate, IsExternalSupplier, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     ''' <summary>
@@ -165,14 +165,14 @@ Public Class PaymentVoucher
     End Function
 
     Public Shared Function ReturnAllPaymentCreditInformation(ByVal Driver As Integer, ByVal IsExternalSupplier As Boolean) As Double
-        Return PaymentVoucherData.ReturnAllPaymentCreditInformation(Driver, IsExternalSupplier)
+        Return PaymentVoucherData.ReturnAllPaymentCreditInformation(Driver, IsExternalSupplier, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     ''' <summary>
     ''' Supplier is a String here, while the other supplier queries take an Integer.
     ''' </summary>
     Public Shared Function ReturnPaymentAllTotalDepositeByDate(ByVal Supplier As String, ByVal IsExternalSupplier As Boolean) As Double
-        Return PaymentVoucherData.ReturnPaymentAllTotalDepositeByDate(Supplier, IsExternalSupplier)
+        Return PaymentVoucherData.ReturnPaymentAllTotalDepositeByDate(Supplier, IsExternalSupplier, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     ''' <summary>

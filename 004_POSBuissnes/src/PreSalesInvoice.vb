@@ -472,7 +472,7 @@ Public Class PreSalesInvoice
 
             ' Every line is saved with the serial flag set.
             iserial = True
-            objInvoiceDataAcces.AddNew_SalveInv(iInv_No, iItem_Barcode, iProducts_Desc, iSub_Cat_ID, iUnit_Price, iQty, iService_Per, iItem_Cost, iDiscount_Per, iTax_Per, iserial, iSell_Price, rowIndex, OfferPrice, OfferQty)
+            objInvoiceDataAcces.AddNew_SalveInv(iInv_No, iItem_Barcode, iProducts_Desc, iSub_Cat_ID, iUnit_Price, iQty, iService_Per, iItem_Cost, iDiscount_Per, iTax_Per, iserial, iSell_Price, rowIndex, OfferPrice, OfferQty, CompID, BranchID)
 
         Next
     End Sub
@@ -480,16 +480,16 @@ Public Class PreSalesInvoice
     ''' Deletes with no filter. Which rows go is decided entirely by the data layer.
     ''' </summary>
     Public Shared Function DeleteProformaSales()
-        Return PreSalesInvoiceDataAcces.DeleteProformaSales()
+        Return PreSalesInvoiceDataAcces.DeleteProformaSales(PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function DeleteProformaMastaer()
-        Return PreSalesInvoiceDataAcces.DeleteProformaMastaer()
+        Return PreSalesInvoiceDataAcces.DeleteProformaMastaer(PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     ''' <summary>
     ''' The table is passed unchanged, and the data layer's Boolean is returned as the result.
     ''' </summary>
     Public Shared Function InsertDataFromSlaveTableToPreInvoice(ByVal dT As DataTable) As Boolean
-        Return PreSalesInvoiceDataAcces.InsertDataFromSlaveTableToPreInvoice(dT)
+        Return PreSalesInvoiceDataAcces.InsertDataFromSlaveTableToPreInvoice(dT, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 End Class

@@ -19,7 +19,7 @@ Partial Public Class PrintCrystalReport
         Dim MAxSrlMasterNo As Integer = 0
         ' The rows are those of the last return serial for this invoice, so earlier returns of the
         ' same invoice are not printed.
-        dt = PrintCrystalReportDataAcces.GetReturnInvoice(PrintCrystalReportDataAcces.SelectLastSrl_MasterNo(InvoiceID))
+        dt = PrintCrystalReportDataAcces.GetReturnInvoice(PrintCrystalReportDataAcces.SelectLastSrl_MasterNo(InvoiceID, r_CompID, r_BranchID))
 
 
         'check the tbl where was the crystal file 
@@ -101,13 +101,13 @@ Partial Public Class PrintCrystalReport
                     d = New DataTable
                     ' Items are looked up by printer name, so a printer with no items in the last
                     ' order gets no ticket.
-                    d = PrintCrystalReportDataAcces.Get_ItemOfLastOrderByGroupNumber(t.Rows(Counter).Item("PrinterNameTex"))
+                    d = PrintCrystalReportDataAcces.Get_ItemOfLastOrderByGroupNumber(t.Rows(Counter).Item("PrinterNameTex"), r_CompID, r_BranchID)
 
                     If d.Rows.Count > 0 Then
                         Dim A As Integer = 0
                         Dim qty As Integer = 0
                         'Call Funtion to Get My Order Number after Execute the Query
-                        A = PrintCrystalReportDataAcces.Get_CurrentOrderNumber(StartTime)
+                        A = PrintCrystalReportDataAcces.Get_CurrentOrderNumber(StartTime, r_CompID, r_BranchID)
                         'Check the order number settings
                         Dim settings As String() = programsettings.GetAllSettings(POSDataAccess.SharedModule.PointNumber, r_CompID, r_BranchID)
 

@@ -27,7 +27,7 @@ Partial Public Class PrintCrystalReport
 
 #End Region
             OrderNumber = 0
-            OrderNumber = POSDataAccess.PrintCrystalReportDataAcces.Get_OrderNumberOnAspecificDate(SellTimeAndDate)
+            OrderNumber = POSDataAccess.PrintCrystalReportDataAcces.Get_OrderNumberOnAspecificDate(SellTimeAndDate, r_CompID, r_BranchID)
             ' Element 199 holds the daily order-number limit used by the counter file below, and 0
             ' turns that counter off.
             st = programsettings.GetAllSettings(POSDataAccess.SharedModule.PointNumber, r_CompID, r_BranchID)

@@ -31,7 +31,7 @@ Partial Public Class PrintCrystalReport
         Dim ActualOrderNumberforTWR As Integer = 0
         ' This single number is used for every printer's copy below, so all copies belong to the
         ' same invoice.
-        nOrderNumber = POSDataAccess.PrintCrystalReportDataAcces.GetMaxInvoice
+        nOrderNumber = POSDataAccess.PrintCrystalReportDataAcces.GetMaxInvoice(r_CompID, r_BranchID)
         Dim SubCategoryForInvoice As DataTable
         ' In split mode nothing is printed for the invoice as a whole; each copy holds only the
         ' rows fetched for its printer.
@@ -83,7 +83,7 @@ Partial Public Class PrintCrystalReport
                                 If SharedModule.OrderNumberingMethod = 0 And nTableNumber <> -1 Then
                                     ActualOrderNumberforTWR = nTableNumber
                                 Else
-                                    ActualOrderNumberforTWR = PrintCrystalReportDataAcces.Get_CurrentOrderNumber(StartTime)
+                                    ActualOrderNumberforTWR = PrintCrystalReportDataAcces.Get_CurrentOrderNumber(StartTime, r_CompID, r_BranchID)
                                     ' settings must have at least 200 entries and entry 199 must
                                     ' convert with CInt, or this line throws. With And both sides
                                     ' are evaluated, so CInt runs twice.
@@ -237,7 +237,7 @@ Partial Public Class PrintCrystalReport
                                     If SharedModule.OrderNumberingMethod = 0 And nTableNumber <> -1 Then
                                         ActualOrderNumberforTWR = nTableNumber
                                     Else
-                                        ActualOrderNumberforTWR = PrintCrystalReportDataAcces.Get_CurrentOrderNumber(StartTime)
+                                        ActualOrderNumberforTWR = PrintCrystalReportDataAcces.Get_CurrentOrderNumber(StartTime, r_CompID, r_BranchID)
                                         Dim settings() As String = programsettings.GetAllSettings(POSDataAccess.SharedModule.PointNumber, r_CompID, r_BranchID)
                                         If ActualOrderNumberforTWR > CInt(settings(199)) And CInt(settings(199)) <> 0 Then
                                         End If
@@ -353,7 +353,7 @@ Partial Public Class PrintCrystalReport
                                     If SharedModule.OrderNumberingMethod = 0 And nTableNumber <> -1 Then
                                         ActualOrderNumberforTWR = nTableNumber
                                     Else
-                                        ActualOrderNumberforTWR = PrintCrystalReportDataAcces.Get_CurrentOrderNumber(StartTime)
+                                        ActualOrderNumberforTWR = PrintCrystalReportDataAcces.Get_CurrentOrderNumber(StartTime, r_CompID, r_BranchID)
                                         Dim settings() As String = programsettings.GetAllSettings(POSDataAccess.SharedModule.PointNumber, r_CompID, r_BranchID)
                                         If ActualOrderNumberforTWR > CInt(settings(199)) And CInt(settings(199)) <> 0 Then
                                         End If
@@ -465,7 +465,7 @@ Partial Public Class PrintCrystalReport
                                         If SharedModule.OrderNumberingMethod = 0 And nTableNumber <> -1 Then
                                             ActualOrderNumberforTWR = nTableNumber
                                         Else
-                                            ActualOrderNumberforTWR = PrintCrystalReportDataAcces.Get_CurrentOrderNumber(StartTime)
+                                            ActualOrderNumberforTWR = PrintCrystalReportDataAcces.Get_CurrentOrderNumber(StartTime, r_CompID, r_BranchID)
                                             Dim settings() As String = programsettings.GetAllSettings(POSDataAccess.SharedModule.PointNumber, r_CompID, r_BranchID)
                                             If ActualOrderNumberforTWR > CInt(settings(199)) And CInt(settings(199)) <> 0 Then
                                             End If
@@ -585,7 +585,7 @@ Partial Public Class PrintCrystalReport
                 If SharedModule.OrderNumberingMethod = 0 And nTableNumber <> -1 Then
                     ActualOrderNumberforTWR = nTableNumber
                 Else
-                    ActualOrderNumberforTWR = PrintCrystalReportDataAcces.Get_CurrentOrderNumber(StartTime)
+                    ActualOrderNumberforTWR = PrintCrystalReportDataAcces.Get_CurrentOrderNumber(StartTime, r_CompID, r_BranchID)
                     Dim settings() As String = programsettings.GetAllSettings(POSDataAccess.SharedModule.PointNumber, r_CompID, r_BranchID)
                     If ActualOrderNumberforTWR > CInt(settings(199)) And CInt(settings(199)) <> 0 Then
                     End If

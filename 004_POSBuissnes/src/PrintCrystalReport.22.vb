@@ -269,10 +269,10 @@ Partial Public Class PrintCrystalReport
     cryRpt.SetParameterValue("PointNumber", PointNumber)
     cryRpt.SetParameterValue("FromDate", StartDate)
 
-    cryRpt.SetParameterValue("CashInDrawer", SalesReportMakerDataAcces.GetCashInDrawer(StartDate, EndDate, CasherID, PointNumber, StartTime, EndTime))
+    cryRpt.SetParameterValue("CashInDrawer", SalesReportMakerDataAcces.GetCashInDrawer(StartDate, EndDate, CasherID, PointNumber, StartTime, EndTime, r_CompID, r_BranchID))
 
     cryRpt.SetParameterValue("ToDate", EndDate)
-    Dim dt As DataTable = SalesReportMakerDataAcces.CountOfDeliveryOrder(StartDate, EndDate, CasherID, PointNumber, StartTime, EndTime)
+    Dim dt As DataTable = SalesReportMakerDataAcces.CountOfDeliveryOrder(StartDate, EndDate, CasherID, PointNumber, StartTime, EndTime, r_CompID, r_BranchID)
     ' Expects the delivery query to return at least one row.
     cryRpt.SetParameterValue("TheCostOfDelivery", dt.Rows(0)("SumDelivery"))
     cryRpt.SetParameterValue("CountOfDileveryOrder", dt.Rows(0)("CountOfDelivary"))

@@ -79,7 +79,7 @@ Partial Public Class PrintCrystalReport
 
         ' Delivery orders are counted over the same date and time window as the main table, so the
         ' totals line up with the rows.
-        Dim dt3 As DataTable = SalesReportMakerDataAcces.CountOfDeliveryOrder(StartDate, EndDate, -1, PointNumber, StartTime, EndTime)
+        Dim dt3 As DataTable = SalesReportMakerDataAcces.CountOfDeliveryOrder(StartDate, EndDate, -1, PointNumber, StartTime, EndTime, r_CompID, r_BranchID)
 
         ObjDoc.SetParameterValue("DeliveryValue", DeliveryValueInGeneral)
         ObjDoc.SetParameterValue("DeliveryCount", dt3)

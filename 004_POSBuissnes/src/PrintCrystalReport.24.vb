@@ -274,7 +274,7 @@ Partial Public Class PrintCrystalReport
     ''' </summary>
     Public Shared Function getLessLimitOfRequestOfProduct(ByVal Sup_ID As Integer)
         Dim dt As New DataTable
-        dt = SalesReportMakerDataAcces.getLessLimitOfRequestOfProduct(Sup_ID)
+        dt = SalesReportMakerDataAcces.getLessLimitOfRequestOfProduct(Sup_ID, r_CompID, r_BranchID)
         Dim rpt As New ReportDocument
         Dim crp2 As New LessLimitOfRequestOfProduct
         Dim crp3 As New LessLimitOfRequestOfProductAr

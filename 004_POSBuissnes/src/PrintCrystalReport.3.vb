@@ -29,16 +29,16 @@ Partial Public Class PrintCrystalReport
                 If SellTimeAndDate = "" Then
                     ' Without a sale date the number comes from the count since StartTime; with a
                     ' date it comes from that day's count.
-                    _orderNumber = PrintCrystalReportDataAcces.Get_CurrentOrderNumber(StartTime)
+                    _orderNumber = PrintCrystalReportDataAcces.Get_CurrentOrderNumber(StartTime, r_CompID, r_BranchID)
                 Else
-                    _orderNumber = PrintCrystalReportDataAcces.Get_OrderNumberOnAspecificDate(SellTimeAndDate)
+                    _orderNumber = PrintCrystalReportDataAcces.Get_OrderNumberOnAspecificDate(SellTimeAndDate, r_CompID, r_BranchID)
                 End If
 
             Else
                 ' For table orders the incoming InvoiceID is printed as the number, and the
                 ' receipt data is loaded for the invoice returned by GetMaxInvoice.
                 _orderNumber = InvoiceID
-                InvoiceID = PrintCrystalReportDataAcces.GetMaxInvoice()
+                InvoiceID = PrintCrystalReportDataAcces.GetMaxInvoice(r_CompID, r_BranchID)
 
             End If
 

@@ -22,7 +22,7 @@ Partial Public Class PrintCrystalReport
 
         ' The invoice printed is the highest number stored, not one passed in, so this must run
         ' after the sale is saved.
-        nInvoiceNo = PrintCrystalReportDataAcces.GetMaxInvoice
+        nInvoiceNo = PrintCrystalReportDataAcces.GetMaxInvoice(r_CompID, r_BranchID)
 
 
         ' In split mode one ticket is printed per printer group. Otherwise a single ticket covers
@@ -78,7 +78,7 @@ Partial Public Class PrintCrystalReport
 
                                 Else
 
-                                    nCurrentOrderNumber = PrintCrystalReportDataAcces.Get_CurrentOrderNumber(SharedModule.StartTime)
+                                    nCurrentOrderNumber = PrintCrystalReportDataAcces.Get_CurrentOrderNumber(SharedModule.StartTime, r_CompID, r_BranchID)
                                     Dim Setting As String() = programsettings.GetAllSettings(POSDataAccess.SharedModule.PointNumber, r_CompID, r_BranchID)
                                     ' Setting(199) is the order-number cap, and 0 turns the
                                     ' counter file off. The file is used only once the day's
@@ -301,7 +301,7 @@ Partial Public Class PrintCrystalReport
 
                                     Else
 
-                                        nCurrentOrderNumber = PrintCrystalReportDataAcces.Get_CurrentOrderNumber(SharedModule.StartTime)
+                                        nCurrentOrderNumber = PrintCrystalReportDataAcces.Get_CurrentOrderNumber(SharedModule.StartTime, r_CompID, r_BranchID)
                                         ' Settings are read again for every group that needs the
                                         ' counter.
                                         Dim Setting As String() = programsettings.GetAllSettings(POSDataAccess.SharedModule.PointNumber, r_CompID, r_BranchID)
@@ -455,7 +455,7 @@ Partial Public Class PrintCrystalReport
 
                                 Else
 
-                                    nCurrentOrderNumber = PrintCrystalReportDataAcces.Get_CurrentOrderNumber(SharedModule.StartTime)
+                                    nCurrentOrderNumber = PrintCrystalReportDataAcces.Get_CurrentOrderNumber(SharedModule.StartTime, r_CompID, r_BranchID)
                                     Dim Setting As String() = programsettings.GetAllSettings(POSDataAccess.SharedModule.PointNumber, r_CompID, r_BranchID)
                                     If nCurrentOrderNumber > CInt(Setting(199)) And CInt(Setting(199)) <> 0 Then
                                         ' Same daily reset of the counter file as in the other
@@ -619,7 +619,7 @@ Partial Public Class PrintCrystalReport
 
                                     Else
 
-                                        nCurrentOrderNumber = PrintCrystalReportDataAcces.Get_CurrentOrderNumber(SharedModule.StartTime)
+                                        nCurrentOrderNumber = PrintCrystalReportDataAcces.Get_CurrentOrderNumber(SharedModule.StartTime, r_CompID, r_BranchID)
                                         Dim Setting As String() = programsettings.GetAllSettings(POSDataAccess.SharedModule.PointNumber, r_CompID, r_BranchID)
                                         If nCurrentOrderNumber > CInt(Setting(199)) And CInt(Setting(199)) <> 0 Then
 
@@ -776,7 +776,7 @@ Partial Public Class PrintCrystalReport
 
                 Else
 
-                    nCurrentOrderNumber = PrintCrystalReportDataAcces.Get_CurrentOrderNumber(SharedModule.StartTime)
+                    nCurrentOrderNumber = PrintCrystalReportDataAcces.Get_CurrentOrderNumber(SharedModule.StartTime, r_CompID, r_BranchID)
 
                 End If
 

@@ -21,7 +21,7 @@ Partial Public Class PrintCrystalReport
         Dim nOrderNumber As Integer = 0
         ' The invoice number is read once, so every ticket of this call prints the same
         ' invoice.
-        nMaxInvoice = GetMaxInvoice()
+        nMaxInvoice = GetMaxInvoice(r_CompID, r_BranchID)
         ' With splitting on, tickets are printed per sub-category printer. With it off, a
         ' single ticket covers the whole invoice.
         If SharedModule.SplitCustomerOrder = True Then
@@ -87,7 +87,7 @@ Partial Public Class PrintCrystalReport
                                     ' Without table numbering, the number comes from
                                     ' Get_CurrentOrderNumber for SharedModule.StartTime. It is
                                     ' read again for every ticket of this call.
-                                    nOrderNumber = Get_CurrentOrderNumber(SharedModule.StartTime)
+                                    nOrderNumber = Get_CurrentOrderNumber(SharedModule.StartTime, r_CompID, r_BranchID)
                                     Dim PrintSettings() As String = programsettings.GetAllSettings(POSDataAccess.SharedModule.PointNumber, r_CompID, r_BranchID)
 
                                     If nOrderNumber > CInt(PrintSettings(199)) And CInt(PrintSettings(199)) <> 0 Then
@@ -230,7 +230,7 @@ Partial Public Class PrintCrystalReport
                                     If SharedModule.OrderNumberingMethod = 0 And nTableNumber <> -1 Then
                                         nOrderNumber = (nTableNumber)
                                     Else
-                                        nOrderNumber = Get_CurrentOrderNumber(SharedModule.StartTime)
+                                        nOrderNumber = Get_CurrentOrderNumber(SharedModule.StartTime, r_CompID, r_BranchID)
                                         Dim PrintSettings() As String = programsettings.GetAllSettings(POSDataAccess.SharedModule.PointNumber, r_CompID, r_BranchID)
 
                                         If nOrderNumber > CInt(PrintSettings(199)) And CInt(PrintSettings(199)) <> 0 Then
@@ -340,7 +340,7 @@ Partial Public Class PrintCrystalReport
                                     If SharedModule.OrderNumberingMethod = 0 And nTableNumber <> -1 Then
                                         nOrderNumber = (nTableNumber)
                                     Else
-                                        nOrderNumber = Get_CurrentOrderNumber(SharedModule.StartTime)
+                                        nOrderNumber = Get_CurrentOrderNumber(SharedModule.StartTime, r_CompID, r_BranchID)
                                         Dim PrintSettings() As String = programsettings.GetAllSettings(POSDataAccess.SharedModule.PointNumber, r_CompID, r_BranchID)
 
                                         If nOrderNumber > CInt(PrintSettings(199)) And CInt(PrintSettings(199)) <> 0 Then
@@ -448,7 +448,7 @@ Partial Public Class PrintCrystalReport
                                         If SharedModule.OrderNumberingMethod = 0 And nTableNumber <> -1 Then
                                             nOrderNumber = (nTableNumber)
                                         Else
-                                            nOrderNumber = Get_CurrentOrderNumber(SharedModule.StartTime)
+                                            nOrderNumber = Get_CurrentOrderNumber(SharedModule.StartTime, r_CompID, r_BranchID)
                                             Dim PrintSettings() As String = programsettings.GetAllSettings(POSDataAccess.SharedModule.PointNumber, r_CompID, r_BranchID)
 
                                             If nOrderNumber > CInt(PrintSettings(199)) And CInt(PrintSettings(199)) <> 0 Then
@@ -562,7 +562,7 @@ Partial Public Class PrintCrystalReport
                     nOrderNumber = (nTableNumber)
                 Else
 
-                    nOrderNumber = Get_CurrentOrderNumber(SharedModule.StartTime)
+                    nOrderNumber = Get_CurrentOrderNumber(SharedModule.StartTime, r_CompID, r_BranchID)
                     Dim PrintSettings() As String = programsettings.GetAllSettings(POSDataAccess.SharedModule.PointNumber, r_CompID, r_BranchID)
                     If nOrderNumber > CInt(PrintSettings(199)) And CInt(PrintSettings(199)) <> 0 Then
                     End If

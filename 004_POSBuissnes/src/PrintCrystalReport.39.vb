@@ -17,9 +17,9 @@ Partial Public Class PrintCrystalReport
         ' An empty date counts orders since StartTime, and any other value counts orders on that
         ' date.
         If SellTimeAndDate = "" Then
-            CountOrderNumber = PrintCrystalReportDataAcces.Get_CurrentOrderNumber(StartTime)
+            CountOrderNumber = PrintCrystalReportDataAcces.Get_CurrentOrderNumber(StartTime, r_CompID, r_BranchID)
         Else
-            CountOrderNumber = PrintCrystalReportDataAcces.Get_OrderNumberOnAspecificDate(SellTimeAndDate)
+            CountOrderNumber = PrintCrystalReportDataAcces.Get_OrderNumberOnAspecificDate(SellTimeAndDate, r_CompID, r_BranchID)
         End If
         Dim programSetting() As String
         programSetting = programsettings.GetAllSettings(POSDataAccess.SharedModule.PointNumber, r_CompID, r_BranchID)
@@ -181,7 +181,7 @@ Partial Public Class PrintCrystalReport
         Dim dt As New DataTable
         Dim Last_Srl_Master_No As Integer = 0
         ' The return invoice is read by the last serial master number recorded for this invoice.
-        dt = PrintCrystalReportDataAcces.GetReturnInvoice(PrintCrystalReportDataAcces.SelectLastSrl_MasterNo(InvoiceID))
+        dt = PrintCrystalReportDataAcces.GetReturnInvoice(PrintCrystalReportDataAcces.SelectLastSrl_MasterNo(InvoiceID, r_CompID, r_BranchID))
         Dim rptDocument As New ReportDocument
 
         ' The return invoice follows the TDS language and printer settings, not the invoice ones.
@@ -239,7 +239,7 @@ Partial Public Class PrintCrystalReport
             dtReport = New DataTable
             ' PrinterNameTex is both the lookup key for the items and the printer the ticket is
             ' sent to.
-            dtReport = PrintCrystalReportDataAcces.Get_ItemOfLastOrderByGroupNumber(dtAllPrinter.Rows(i)("PrinterNameTex"))
+            dtReport = PrintCrystalReportDataAcces.Get_ItemOfLastOrderByGroupNumber(dtAllPrinter.Rows(i)("PrinterNameTex"), r_CompID, r_BranchID)
 
             If dtReport.Rows.Count > 0 Then
                 Dim OrderNumber As Integer = 0
@@ -247,7 +247,7 @@ Partial Public Class PrintCrystalReport
                 Dim CountOrderNumber As Integer = 0
 
 
-                CountOrderNumber = PrintCrystalReportDataAcces.Get_CurrentOrderNumber(StartTime)
+                CountOrderNumber = PrintCrystalReportDataAcces.Get_CurrentOrderNumber(StartTime, r_CompID, r_BranchID)
 
                 programSetting = programsettings.GetAllSettings(POSDataAccess.SharedModule.PointNumber, r_CompID, r_BranchID)
                 If CountOrderNumber > (CInt(programSetting(199))) And CInt(programSetting(199)) <> 0 Then

@@ -72,7 +72,7 @@ Partial Public Class PrintCrystalReport
                                 If OrderNumberingMethod = 0 And nTableNumber <> -1 Then
                                     nnOrderNum = nTableNumber
                                 Else
-                                    nnOrderNum = Get_CurrentOrderNumber(StartTime)
+                                    nnOrderNum = Get_CurrentOrderNumber(StartTime, r_CompID, r_BranchID)
                                     Dim outSetting() As String = GetAllSettings(PointNumber, r_CompID, r_BranchID)
                                     ' The local counter replaces the order number only when a
                                     ' nonzero limit is set in setting 199 and the current number
@@ -333,7 +333,7 @@ Partial Public Class PrintCrystalReport
                                         ' never advance it. So later tickets reuse the number the
                                         ' first ticket wrote, or the current order number when the
                                         ' limit is not exceeded.
-                                        nnOrderNum = Get_CurrentOrderNumber(StartTime)
+                                        nnOrderNum = Get_CurrentOrderNumber(StartTime, r_CompID, r_BranchID)
                                         Dim outSetting() As String = GetAllSettings(PointNumber, r_CompID, r_BranchID)
                                         If nnOrderNum > CInt(outSetting(199)) And Not CInt(outSetting(199)) = 0 Then
 
@@ -475,7 +475,7 @@ Partial Public Class PrintCrystalReport
                                     If OrderNumberingMethod = 0 And nTableNumber <> -1 Then
                                         nnOrderNum = nTableNumber
                                     Else
-                                        nnOrderNum = Get_CurrentOrderNumber(StartTime)
+                                        nnOrderNum = Get_CurrentOrderNumber(StartTime, r_CompID, r_BranchID)
                                         Dim outSetting() As String = GetAllSettings(PointNumber, r_CompID, r_BranchID)
                                         If nnOrderNum > CInt(outSetting(199)) And Not CInt(outSetting(199)) = 0 Then
 
@@ -652,7 +652,7 @@ Partial Public Class PrintCrystalReport
                                         If OrderNumberingMethod = 0 And nTableNumber <> -1 Then
                                             nnOrderNum = nTableNumber
                                         Else
-                                            nnOrderNum = Get_CurrentOrderNumber(StartTime)
+                                            nnOrderNum = Get_CurrentOrderNumber(StartTime, r_CompID, r_BranchID)
                                             Dim outSetting() As String = GetAllSettings(PointNumber, r_CompID, r_BranchID)
                                             If nnOrderNum > CInt(outSetting(199)) And Not CInt(outSetting(199)) = 0 Then
 
@@ -820,7 +820,7 @@ Partial Public Class PrintCrystalReport
                 If OrderNumberingMethod = 0 And nTableNumber <> -1 Then
                     nnOrderNum = nTableNumber
                 Else
-                    nnOrderNum = Get_CurrentOrderNumber(StartTime)
+                    nnOrderNum = Get_CurrentOrderNumber(StartTime, r_CompID, r_BranchID)
 
                 End If
 

@@ -24,7 +24,7 @@ Partial Public Class PrintCrystalReport
         Dim SubCategorytable As DataTable
         ' The invoice printed is whatever GetMaxInvoice returns, so this must run after the
         ' invoice being printed has been saved.
-        InvoiceNumber = PrintCrystalReportDataAcces.GetMaxInvoice()
+        InvoiceNumber = PrintCrystalReportDataAcces.GetMaxInvoice(r_CompID, r_BranchID)
         ' False prints a single slip with every line. True prints one slip per distinct
         ' sub-category or secondary printer, each holding only the lines for that printer.
         If SplitCustomerOrder = False Then
@@ -58,7 +58,7 @@ Partial Public Class PrintCrystalReport
                 If OrderNumberingMethod = 0 And nTableNumber <> -1 Then
                     OrderNumber = nTableNumber
                 Else
-                    OrderNumber = PrintCrystalReportDataAcces.Get_CurrentOrderNumber(StartTime)
+                    OrderNumber = PrintCrystalReportDataAcces.Get_CurrentOrderNumber(StartTime, r_CompID, r_BranchID)
                     Dim settingsvalues As String() = programsettings.GetAllSettings(PointNumber, r_CompID, r_BranchID)
                     If OrderNumber > CInt(settingsvalues(199)) And CInt(settingsvalues(199)) <> 0 Then
                     End If
@@ -204,7 +204,7 @@ Partial Public Class PrintCrystalReport
                                 If OrderNumberingMethod = 0 And nTableNumber <> -1 Then
                                     OrderNumber = nTableNumber
                                 Else
-                                    OrderNumber = PrintCrystalReportDataAcces.Get_CurrentOrderNumber(StartTime)
+                                    OrderNumber = PrintCrystalReportDataAcces.Get_CurrentOrderNumber(StartTime, r_CompID, r_BranchID)
                                     Dim settingsvalues As String() = programsettings.GetAllSettings(PointNumber, r_CompID, r_BranchID)
                                     If OrderNumber > CInt(settingsvalues(199)) And CInt(settingsvalues(199)) <> 0 Then
                                     End If
@@ -325,7 +325,7 @@ Partial Public Class PrintCrystalReport
                                     If OrderNumberingMethod = 0 And nTableNumber <> -1 Then
                                         OrderNumber = nTableNumber
                                     Else
-                                        OrderNumber = PrintCrystalReportDataAcces.Get_CurrentOrderNumber(StartTime)
+                                        OrderNumber = PrintCrystalReportDataAcces.Get_CurrentOrderNumber(StartTime, r_CompID, r_BranchID)
                                         Dim settingsvalues As String() = programsettings.GetAllSettings(PointNumber, r_CompID, r_BranchID)
                                         If OrderNumber > CInt(settingsvalues(199)) And CInt(settingsvalues(199)) <> 0 Then
                                         End If
@@ -440,7 +440,7 @@ Partial Public Class PrintCrystalReport
                                 If OrderNumberingMethod = 0 And nTableNumber <> -1 Then
                                     OrderNumber = nTableNumber
                                 Else
-                                    OrderNumber = PrintCrystalReportDataAcces.Get_CurrentOrderNumber(StartTime)
+                                    OrderNumber = PrintCrystalReportDataAcces.Get_CurrentOrderNumber(StartTime, r_CompID, r_BranchID)
                                     Dim settingsvalues As String() = programsettings.GetAllSettings(PointNumber, r_CompID, r_BranchID)
                                     If OrderNumber > CInt(settingsvalues(199)) And CInt(settingsvalues(199)) <> 0 Then
                                     End If
@@ -558,7 +558,7 @@ Partial Public Class PrintCrystalReport
                                     If OrderNumberingMethod = 0 And nTableNumber <> -1 Then
                                         OrderNumber = nTableNumber
                                     Else
-                                        OrderNumber = PrintCrystalReportDataAcces.Get_CurrentOrderNumber(StartTime)
+                                        OrderNumber = PrintCrystalReportDataAcces.Get_CurrentOrderNumber(StartTime, r_CompID, r_BranchID)
                                         Dim settingsvalues As String() = programsettings.GetAllSettings(PointNumber, r_CompID, r_BranchID)
                                         If OrderNumber > CInt(settingsvalues(199)) And CInt(settingsvalues(199)) <> 0 Then
                                         End If

@@ -217,7 +217,7 @@ Partial Public Class PrintCrystalReport
 
         Dim CanPrint As Integer = 0
         Dim dt As New DataTable
-        dt = SalesReportMakerDataAcces.dtAllMasterWastedAndSampleInformationForReport(StartDate, EndDate, StarTime, EndTime, Cashier_No, Item_Barcode, Sub_Cat_ID, Tax_Per, Point_Number, MasterWS_Type)
+        dt = SalesReportMakerDataAcces.dtAllMasterWastedAndSampleInformationForReport(StartDate, EndDate, StarTime, EndTime, Cashier_No, Item_Barcode, Sub_Cat_ID, Tax_Per, Point_Number, MasterWS_Type, r_CompID, r_BranchID)
         Dim Report As New CrystalDecisions.CrystalReports.Engine.ReportDocument
 
         If SharedModule.PrintInvoiceLanguage = 1 Then

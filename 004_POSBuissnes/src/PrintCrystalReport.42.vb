@@ -57,10 +57,10 @@ Partial Public Class PrintCrystalReport
         report.SetParameterValue("PointNumber", PointNumber)
 
         report.SetParameterValue("FromDate", StartDate)
-        report.SetParameterValue("CashInDrawer", POSDataAccess.SalesReportMakerDataAcces.GetCashInDrawer(StartDate, EndDate, CasherID, PointNumber, StartTime, EndTime))
+        report.SetParameterValue("CashInDrawer", POSDataAccess.SalesReportMakerDataAcces.GetCashInDrawer(StartDate, EndDate, CasherID, PointNumber, StartTime, EndTime, r_CompID, r_BranchID))
         report.SetParameterValue("ToDate", EndDate)
         Dim CountOfDileveryOrder As DataTable
-        CountOfDileveryOrder = POSDataAccess.SalesReportMakerDataAcces.CountOfDeliveryOrder(StartDate, EndDate, CasherID, PointNumber, StartTime, EndTime)
+        CountOfDileveryOrder = POSDataAccess.SalesReportMakerDataAcces.CountOfDeliveryOrder(StartDate, EndDate, CasherID, PointNumber, StartTime, EndTime, r_CompID, r_BranchID)
         report.SetParameterValue("TheCostOfDelivery", TheCostOfDelivery)
         report.SetParameterValue("CountOfDileveryOrder", CountOfDileveryOrder)
         ' Setting PrinterName throws when the configured name is not an exact installed printer.
@@ -234,7 +234,7 @@ Partial Public Class PrintCrystalReport
 
         Dim dt As New DataTable
         Dim dtAllTaxValue As New DataTable
-        dt = POSDataAccess.SalesReportMakerDataAcces.SalesReport(StartDate, EndDate, StartTime, EndTime)
+        dt = POSDataAccess.SalesReportMakerDataAcces.SalesReport(StartDate, EndDate, StartTime, EndTime, r_CompID, r_BranchID)
 
         Dim report As ReportDocument
         report = New ReportDocument
@@ -366,7 +366,7 @@ Partial Public Class PrintCrystalReport
         End Try
         Dim CountOfDileveryOrder As DataTable
         ' -1 counts delivery orders for all cashiers, at the shared point number.
-        CountOfDileveryOrder = POSDataAccess.SalesReportMakerDataAcces.CountOfDeliveryOrder(StartDate, EndDate, -1, POSDataAccess.SharedModule.PointNumber, StartTime, EndTime)
+        CountOfDileveryOrder = POSDataAccess.SalesReportMakerDataAcces.CountOfDeliveryOrder(StartDate, EndDate, -1, POSDataAccess.SharedModule.PointNumber, StartTime, EndTime, r_CompID, r_BranchID)
         report.SetDataSource(dt)
         report.SetParameterValue("DeliveryValue", DeliveryValueInGeneral)
         report.SetParameterValue("DeliveryCount", CountOfDileveryOrder)

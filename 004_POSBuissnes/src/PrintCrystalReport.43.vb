@@ -203,7 +203,7 @@ Partial Public Class PrintCrystalReport
     ''' </summary>
     Public Shared Function getLessLimitOfRequestOfProduct1111(ByVal Sup_ID As Integer)
         Dim dtsAllTable As New DataTable
-        dtsAllTable = SalesReportMakerDataAcces.getLessLimitOfRequestOfProduct(Sup_ID)
+        dtsAllTable = SalesReportMakerDataAcces.getLessLimitOfRequestOfProduct(Sup_ID, r_CompID, r_BranchID)
         Dim objReportDocument As New ReportDocument
         If SharedModule.LanguageOfReportInSalesReportPage = 1 Then
             objReportDocument.Load("Rpt\LessLimitOfRequestOfProduct.rpt")

@@ -20,13 +20,13 @@ Partial Public Class PrintCrystalReport
             If OrderNumberingMethod = 0 And nTableNumber <> -1 Then
                 PrintOrder_PriceWithoutTDSAutoRepairt(OrderNo, True, nTableNumber, point_No, "", CompanyIncludeTax, CarInformation)
             Else
-                PrintOrder_PriceWithoutTDSAutoRepairt(OrderNo, False, POSDataAccess.PrintCrystalReportDataAcces.GetMaxInvoice, point_No, "", CompanyIncludeTax, CarInformation)
+                PrintOrder_PriceWithoutTDSAutoRepairt(OrderNo, False, POSDataAccess.PrintCrystalReportDataAcces.GetMaxInvoice(r_CompID, r_BranchID), point_No, "", CompanyIncludeTax, CarInformation)
             End If
         Else
             If OrderNumberingMethod = 0 And nTableNumber <> -1 Then
                 PrintOrder_PriceWithoutTDS_Print(OrderNo, True, nTableNumber, point_No, "", CompanyIncludeTax)
             Else
-                PrintOrder_PriceWithoutTDS_Print(OrderNo, False, POSDataAccess.PrintCrystalReportDataAcces.GetMaxInvoice, point_No, "", CompanyIncludeTax)
+                PrintOrder_PriceWithoutTDS_Print(OrderNo, False, POSDataAccess.PrintCrystalReportDataAcces.GetMaxInvoice(r_CompID, r_BranchID), point_No, "", CompanyIncludeTax)
             End If
         End If
     End Sub
@@ -40,16 +40,16 @@ Partial Public Class PrintCrystalReport
                                                              bSysIsAutoRepair As Boolean, CarInformation As String)
         If bSysIsAutoRepair = True Then
             If InvoiceID = -1 Then
-                PrintDetailsOfInvoiceByInvoiceIDWhitoutTDSAutoRepair(POSDataAccess.PrintCrystalReportDataAcces.GetMaxInvoice, point_No, CompanyIncludeTax, CarInformation)
-                ChangeQuantityDataAcces.IncreaseNumberOfPrintOfInvoice(POSDataAccess.PrintCrystalReportDataAcces.GetMaxInvoice)
+                PrintDetailsOfInvoiceByInvoiceIDWhitoutTDSAutoRepair(POSDataAccess.PrintCrystalReportDataAcces.GetMaxInvoice(r_CompID, r_BranchID), point_No, CompanyIncludeTax, CarInformation)
+                ChangeQuantityDataAcces.IncreaseNumberOfPrintOfInvoice(POSDataAccess.PrintCrystalReportDataAcces.GetMaxInvoice(r_CompID, r_BranchID))
             Else
                 PrintDetailsOfInvoiceByInvoiceIDWhitoutTDSAutoRepair(InvoiceID, point_No, CompanyIncludeTax, CarInformation)
                 ChangeQuantityDataAcces.IncreaseNumberOfPrintOfInvoice(InvoiceID)
             End If
         Else
             If InvoiceID = -1 Then
-                PrintDetailsOfInvoiceByInvoiceIDWhitoutTDS(POSDataAccess.PrintCrystalReportDataAcces.GetMaxInvoice, point_No, CompanyIncludeTax, r_CompID, r_BranchID)
-                ChangeQuantityDataAcces.IncreaseNumberOfPrintOfInvoice(POSDataAccess.PrintCrystalReportDataAcces.GetMaxInvoice)
+                PrintDetailsOfInvoiceByInvoiceIDWhitoutTDS(POSDataAccess.PrintCrystalReportDataAcces.GetMaxInvoice(r_CompID, r_BranchID), point_No, CompanyIncludeTax, r_CompID, r_BranchID)
+                ChangeQuantityDataAcces.IncreaseNumberOfPrintOfInvoice(POSDataAccess.PrintCrystalReportDataAcces.GetMaxInvoice(r_CompID, r_BranchID))
             Else
                 PrintDetailsOfInvoiceByInvoiceIDWhitoutTDS(InvoiceID, point_No, CompanyIncludeTax, r_CompID, r_BranchID)
                 ChangeQuantityDataAcces.IncreaseNumberOfPrintOfInvoice(InvoiceID)
@@ -84,7 +84,7 @@ Partial Public Class PrintCrystalReport
                     Else
                         ' MaxInv is refreshed only on this path. Otherwise the caller's value,
                         ' default 0, reaches PrintDetailsOfTheLastInvoice further down.
-                        MaxInv = POSDataAccess.PrintCrystalReportDataAcces.GetMaxInvoice
+                        MaxInv = POSDataAccess.PrintCrystalReportDataAcces.GetMaxInvoice(r_CompID, r_BranchID)
                         PrintTheLastInvoice(nR_ID, PosFromTxt, MaxInv)
                     End If
                 End If

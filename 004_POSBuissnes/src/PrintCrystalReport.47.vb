@@ -266,13 +266,13 @@ ByVal CalDelValWithSalesReport As Object, ByVal CalDelCostWithSalesReport As Obj
         End If
 
         Dim CashInDrawer As Double
-        CashInDrawer = GetCashInDrawer(StartDate, EndDate, CasherID, PointNumber, StartTime, EndTime)
+        CashInDrawer = GetCashInDrawer(StartDate, EndDate, CasherID, PointNumber, StartTime, EndTime, r_CompID, r_BranchID)
 
         ' For example, a drawer of 1000, delivery value 50 and delivery cost 20 gives 1030.
         ' DeliveryCost defaults to 0.
         crReportDocument.SetParameterValue("CashInDrawer", (CashInDrawer + DeliveryValue) - DeliveryCost)
 
-        Dim dt_countOfDeliveryOrder = CountOfDeliveryOrder(StartDate, EndDate, CasherID, PointNumber, StartTime, EndTime)
+        Dim dt_countOfDeliveryOrder = CountOfDeliveryOrder(StartDate, EndDate, CasherID, PointNumber, StartTime, EndTime, r_CompID, r_BranchID)
 
         Try
             crReportDocument.PrintOptions.PrinterName = PrinterNameOfReportInSalesReportPage

@@ -307,13 +307,13 @@ Partial Public Class PrintCrystalReport
         End If
 
         'Cash in Drawer
-        Dim GetCashInDrawer As Double = SalesReportMakerDataAcces.GetCashInDrawer(StartDate, EndDate, CasherID, PointNumber, StartTime, EndTime)
+        Dim GetCashInDrawer As Double = SalesReportMakerDataAcces.GetCashInDrawer(StartDate, EndDate, CasherID, PointNumber, StartTime, EndTime, r_CompID, r_BranchID)
         ' The drawer figure is adjusted by the DeliveryCost argument here, not by the shared
         ' delivery cost used below. For example, a drawer of 1000, delivery 50, cost 20 and multi
         ' cash 30 prints 1060.
         objectReportDocument.SetParameterValue("CashInDrawer", (GetCashInDrawer + DeliveryValue) - DeliveryCost + SumCashMulti)
 
-        Dim CountDelevery As DataTable = SalesReportMakerDataAcces.CountOfDeliveryOrder(StartDate, EndDate, CasherID, PointNumber, StartTime, EndTime)
+        Dim CountDelevery As DataTable = SalesReportMakerDataAcces.CountOfDeliveryOrder(StartDate, EndDate, CasherID, PointNumber, StartTime, EndTime, r_CompID, r_BranchID)
         ' Rows(0) requires CountOfDeliveryOrder to return at least one row. An empty table throws
         ' here, outside any Try.
         objectReportDocument.SetParameterValue("CountOfDileveryOrder", CountDelevery.Rows(0)("CountOfDelivary"))

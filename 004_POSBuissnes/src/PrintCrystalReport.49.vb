@@ -118,29 +118,29 @@ Public Class programsettings
         Return ProgramSettingsDataAcces.GetAllSettings(pointNo, CompID, BranchID)
     End Function
     Public Shared Function GetSettingById(ByVal settingId As Object) As String
-        Return ProgramSettingsDataAcces.GetSettingsById(settingId)
+        Return ProgramSettingsDataAcces.GetSettingsById(settingId, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function GetHoldPassword(ByVal Point) As String
-        Return ProgramSettingsDataAcces.GetHoldPassword(Point)
+        Return ProgramSettingsDataAcces.GetHoldPassword(Point, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
 
     End Function
     Public Shared Function GetOpenCash(ByVal Point) As String
-        Return ProgramSettingsDataAcces.GetOpenCash(Point)
+        Return ProgramSettingsDataAcces.GetOpenCash(Point, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function GetDiscountOnComboPassword(ByVal Point) As String
-        Return ProgramSettingsDataAcces.GetDiscountOnComboPassword(Point)
+        Return ProgramSettingsDataAcces.GetDiscountOnComboPassword(Point, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function GetPackupPassword(ByVal Point) As String
-        Return ProgramSettingsDataAcces.GetPackupPassword(Point)
+        Return ProgramSettingsDataAcces.GetPackupPassword(Point, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function GetChangeSalePricePassword(ByVal Point) As String
-        Return ProgramSettingsDataAcces.GetChangeSalePricePassword(Point)
+        Return ProgramSettingsDataAcces.GetChangeSalePricePassword(Point, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function SaveAccountSetting(ByVal BoxAccount, ByVal SalesAccount, ByVal ReturnSalesAccount, ByVal TaxAccount, ByVal PurchasesAccount, ByVal ReturnPurchasesAccount)
-        ProgramSettingsDataAcces.SaveAccountSetting(BoxAccount, SalesAccount, ReturnSalesAccount, TaxAccount, PurchasesAccount, ReturnPurchasesAccount)
+        ProgramSettingsDataAcces.SaveAccountSetting(BoxAccount, SalesAccount, ReturnSalesAccount, TaxAccount, PurchasesAccount, ReturnPurchasesAccount, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function FillAccountIntegration() As System.Data.DataTable
-        Return ProgramSettingsDataAcces.FillAccountIntegration()
+        Return ProgramSettingsDataAcces.FillAccountIntegration(PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function GetAll_Language() As System.Data.DataSet
         Return ProgramSettingsDataAcces.GetAll_Language()

@@ -22,7 +22,7 @@ Partial Public Class PrintCrystalReport
 
         ' Every ticket below belongs to this one invoice number, fetched once before any ticket is
         ' built.
-        InvoiceNumber = PrintCrystalReportDataAcces.GetMaxInvoice
+        InvoiceNumber = PrintCrystalReportDataAcces.GetMaxInvoice(r_CompID, r_BranchID)
 
         ' SplitCustomerOrder is read once. It decides between per-printer tickets and a single
         ' ticket for the whole invoice.
@@ -96,7 +96,7 @@ Partial Public Class PrintCrystalReport
                                 If (OrderNumberingMethod = 0) And nTableNumber <> -1 Then
                                     Ordernumber = nTableNumber
                                 Else
-                                    Ordernumber = PrintCrystalReportDataAcces.Get_CurrentOrderNumber(StartTime)
+                                    Ordernumber = PrintCrystalReportDataAcces.Get_CurrentOrderNumber(StartTime, r_CompID, r_BranchID)
 
                                     Dim ss4 As String() = programsettings.GetAllSettings(POSDataAccess.SharedModule.PointNumber, r_CompID, r_BranchID)
 
@@ -285,7 +285,7 @@ Partial Public Class PrintCrystalReport
                                     If (OrderNumberingMethod = 0) And nTableNumber <> -1 Then
                                         Ordernumber = nTableNumber
                                     Else
-                                        Ordernumber = PrintCrystalReportDataAcces.Get_CurrentOrderNumber(StartTime)
+                                        Ordernumber = PrintCrystalReportDataAcces.Get_CurrentOrderNumber(StartTime, r_CompID, r_BranchID)
 
                                         Dim ss4 As String() = programsettings.GetAllSettings(POSDataAccess.SharedModule.PointNumber, r_CompID, r_BranchID)
 
@@ -438,7 +438,7 @@ Partial Public Class PrintCrystalReport
                                 If (OrderNumberingMethod = 0) And nTableNumber <> -1 Then
                                     Ordernumber = nTableNumber
                                 Else
-                                    Ordernumber = PrintCrystalReportDataAcces.Get_CurrentOrderNumber(StartTime)
+                                    Ordernumber = PrintCrystalReportDataAcces.Get_CurrentOrderNumber(StartTime, r_CompID, r_BranchID)
 
                                     Dim ss4 As String() = programsettings.GetAllSettings(POSDataAccess.SharedModule.PointNumber, r_CompID, r_BranchID)
 
@@ -589,7 +589,7 @@ Partial Public Class PrintCrystalReport
                                     If (OrderNumberingMethod = 0) And nTableNumber <> -1 Then
                                         Ordernumber = nTableNumber
                                     Else
-                                        Ordernumber = PrintCrystalReportDataAcces.Get_CurrentOrderNumber(StartTime)
+                                        Ordernumber = PrintCrystalReportDataAcces.Get_CurrentOrderNumber(StartTime, r_CompID, r_BranchID)
 
                                         Dim ss4 As String() = programsettings.GetAllSettings(POSDataAccess.SharedModule.PointNumber, r_CompID, r_BranchID)
 
@@ -748,7 +748,7 @@ Partial Public Class PrintCrystalReport
                 If (OrderNumberingMethod = 0) And nTableNumber <> -1 Then
                     Ordernumber = nTableNumber
                 Else
-                    Ordernumber = PrintCrystalReportDataAcces.Get_CurrentOrderNumber(StartTime)
+                    Ordernumber = PrintCrystalReportDataAcces.Get_CurrentOrderNumber(StartTime, r_CompID, r_BranchID)
 
                     Dim ss4 As String() = programsettings.GetAllSettings(POSDataAccess.SharedModule.PointNumber, r_CompID, r_BranchID)
 

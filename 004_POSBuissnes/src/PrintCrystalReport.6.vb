@@ -18,7 +18,7 @@ Partial Public Class PrintCrystalReport
         Dim OrderNo As Integer = 0
 
         Dim Dt As New DataTable
-        OrderNo = POSDataAccess.PrintCrystalReportDataAcces.Get_OrderNumberOnAspecificDate(SellTimeAndDate)
+        OrderNo = POSDataAccess.PrintCrystalReportDataAcces.Get_OrderNumberOnAspecificDate(SellTimeAndDate, r_CompID, r_BranchID)
 
         Dim ReportSource As ReportDocument
 
@@ -221,7 +221,7 @@ Partial Public Class PrintCrystalReport
     ''' This function is used when store in hols table
     ''' </summary>
     Public Shared Function Get_OrderNo() As Integer
-        Return POSDataAccess.PrintCrystalReportDataAcces.Get_CurrentOrderNumber(StartTime)
+        Return POSDataAccess.PrintCrystalReportDataAcces.Get_CurrentOrderNumber(StartTime, r_CompID, r_BranchID)
     End Function
 
     Public Shared Sub PrintKitchenReportFromScreenOrder(OrderNo As Integer, OrderType As String, PointName As String, PointId As Integer, NoteOrder As String)

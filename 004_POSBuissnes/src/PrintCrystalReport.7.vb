@@ -168,13 +168,13 @@ Partial Public Class PrintCrystalReport
                 Report.SetParameterValue("PointNumber", "جميع نقاط البيع")
             End If
         End If
-        Dim ChashInDrawer As Double = SalesReportMakerDataAcces.GetCashInDrawer(StartDate, EndDate, CasherID, PointNumber, StartTime, EndTime)  '  Cash in Drawwer
+        Dim ChashInDrawer As Double = SalesReportMakerDataAcces.GetCashInDrawer(StartDate, EndDate, CasherID, PointNumber, StartTime, EndTime, r_CompID, r_BranchID)  '  Cash in Drawwer
         ' Cash in the drawer adds the delivery value and takes off the delivery cost. For example,
         ' a drawer of 1000 with 150 delivery and 30 cost prints 1120.
         Report.SetParameterValue("CashInDrawer", ChashInDrawer + DeliveryValue - DeliveryCost)
 
         Dim DT1 As DataTable
-        DT1 = SalesReportMakerDataAcces.CountOfDeliveryOrder(StartDate, EndDate, CasherID, PointNumber, StartTime, EndTime)
+        DT1 = SalesReportMakerDataAcces.CountOfDeliveryOrder(StartDate, EndDate, CasherID, PointNumber, StartTime, EndTime, r_CompID, r_BranchID)
         Report.SetParameterValue("CountOfDileveryOrder", DeliveryValue)
 
         Report.SetParameterValue("TotalReturnsValue", TotalReturnsValue)

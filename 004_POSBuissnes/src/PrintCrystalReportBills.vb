@@ -20,9 +20,9 @@ Partial Public Class PrintCrystalReport
         ' current-order path.
         If SellTimeAndDate = "" Then
 
-            CurrentorderNumber = Get_CurrentOrderNumber(StartTime)
+            CurrentorderNumber = Get_CurrentOrderNumber(StartTime, CompID, BranchID)
         Else
-            CurrentorderNumber = Get_OrderNumberOnAspecificDate(SellTimeAndDate)
+            CurrentorderNumber = Get_OrderNumberOnAspecificDate(SellTimeAndDate, CompID, BranchID)
         End If
 
         ' Settings are read by fixed position: 137, 199 and 206 are used below, so the array must

@@ -456,7 +456,7 @@ Public Class Product
     ''' Searches by name only and takes no CompID or BranchID.
     ''' </summary>
     Public Shared Function SearchProduct(ByVal pName As String) As DataSet
-        Return ProductData.SearchProductByName(pName)
+        Return ProductData.SearchProductByName(pName, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     ''' <summary>
     ''' This Shared filter is copied into ProductData.SubCatID by GetAllProdectCreatedbyQty and
@@ -474,21 +474,21 @@ Public Class Product
         Return ProductData.dtGetScaleItem(CompanyIncludeTax, SalePriceType, ScaleClass)
     End Function
     Public Shared Function CheckBarcode(ByVal Bacode As String) As DataTable
-        Return ProductData.CheckBarcode(Bacode)
+        Return ProductData.CheckBarcode(Bacode, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     Public Shared Function dtGetScaleItemTransfer(ByVal CompanyIncludeTax As Boolean, ByVal SalePriceType As Integer, ByVal ScaleClass As Integer) As DataTable
-        Return ProductData.dtGetScaleItemTransfer(CompanyIncludeTax, SalePriceType, ScaleClass)
+        Return ProductData.dtGetScaleItemTransfer(CompanyIncludeTax, SalePriceType, ScaleClass, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     Public Shared Function ExportToExcel(ByVal CompanyIncludeTax As Boolean, ByVal SalePriceType As Integer, ByVal ScaleClass As Integer) As DataTable
-        Return ProductData.ExportToExcel(CompanyIncludeTax, SalePriceType, ScaleClass)
+        Return ProductData.ExportToExcel(CompanyIncludeTax, SalePriceType, ScaleClass, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function ExportToExcelSC(ByVal CompanyIncludeTax As Boolean, ByVal SalePriceType As Integer, ByVal ScaleClass As Integer, ByVal SC As Integer) As DataTable
-        Return ProductData.ExportToExcelSC(CompanyIncludeTax, SalePriceType, ScaleClass, SC)
+        Return ProductData.ExportToExcelSC(CompanyIncludeTax, SalePriceType, ScaleClass, SC, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function ExportToExcelMotex(ByVal CompanyIncludeTax As Boolean, ByVal SalePriceType As Integer, ByVal ScaleClass As Integer, ByVal SC As Integer) As DataTable
-        Return ProductData.ExportToExcelMotex(CompanyIncludeTax, SalePriceType, ScaleClass, SC)
+        Return ProductData.ExportToExcelMotex(CompanyIncludeTax, SalePriceType, ScaleClass, SC, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     ''' <summary>
     ''' Each label setting method from here on hands its single untyped argument to the method of
@@ -597,16 +597,16 @@ Public Class Product
         Return ProductData.SelectProductCostInformations(WithTax, PriceType, ShowZeroQty, P_Cat_No, M_No, Sup_ID, StoreNo, CompID, BranchID)
     End Function
     Public Shared Function SelectProductCostInformationsBycode(ByVal WithTax As Boolean, ByVal PriceType As Integer, ByVal ShowZeroQty As Boolean, ByVal Bcode As String) As DataTable
-        Return ProductData.SelectProductCostInformationsBycode(WithTax, PriceType, ShowZeroQty, Bcode)
+        Return ProductData.SelectProductCostInformationsBycode(WithTax, PriceType, ShowZeroQty, Bcode, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function SelectProdectBycat(ByVal Sub_Cat As Integer, ByVal CompId As Integer, ByVal BranchId As Integer) As DataTable
         Return ProductData.SelectProdectBycat(Sub_Cat, CompId, BranchId)
     End Function
     Public Shared Function SelectMaterialinventories(ByVal StoreNo As Integer, ByVal WithTax As Boolean, ByVal PriceType As Integer, ByVal P_Cat_No As Integer, ByVal M_No As Integer) As DataTable
-        Return ProductData.SelectMaterialinventories(StoreNo, WithTax, PriceType, P_Cat_No, M_No)
+        Return ProductData.SelectMaterialinventories(StoreNo, WithTax, PriceType, P_Cat_No, M_No, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function SelectQtyFromStore(ByVal StoreNo As Integer) As DataTable
-        Return ProductData.SelectQtyFromStore(StoreNo)
+        Return ProductData.SelectQtyFromStore(StoreNo, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     Public Shared Function SelectMaterialinventoriesByBarcodID(ByVal ItemBarcode As String, ByVal StoreNo As Integer, ByVal WithTax As Boolean, ByVal PriceType As Integer, ByVal CompID As Integer, ByVal BranchID As Integer) As DataTable
@@ -670,7 +670,7 @@ Public Class Product
     ''' 7.5 and text with no leading number gives 0. _pID and _pPrice3 go through unconverted.
     ''' </summary>
     Public Shared Function InsertEncryptProducts(ByVal _pID, ByVal _pPrice3, ByVal _Qty2, ByVal _Qty3)
-        Return ProductData.AddEncryptProduct(_pID, _pPrice3, Val(_Qty2), Val(_Qty3))
+        Return ProductData.AddEncryptProduct(_pID, _pPrice3, Val(_Qty2), Val(_Qty3), PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function GetTaxId(ByVal TaxVal As Double) As Integer
         Return ProductData.GetTaxId(TaxVal)
@@ -679,10 +679,10 @@ Public Class Product
     ''' Uses the same Val conversion as InsertEncryptProducts.
     ''' </summary>
     Public Shared Function UpdateEncryptProducts(ByVal _pID, ByVal _pPrice3, ByVal _Qty2, ByVal _Qty3)
-        Return ProductData.UpdateEncryptProduct(_pID, _pPrice3, Val(_Qty2), Val(_Qty3))
+        Return ProductData.UpdateEncryptProduct(_pID, _pPrice3, Val(_Qty2), Val(_Qty3), PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function GetEncryptProducts(ByVal _pID)
-        Return ProductData.GetEncryptProducts(_pID)
+        Return ProductData.GetEncryptProducts(_pID, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     ''' <summary>
     ''' SubCatNo is taken as text here and passed through with PrvSt unchanged.
@@ -692,14 +692,14 @@ Public Class Product
     End Function
 
     Public Shared Function SelectProductBalance(ByVal pID As String) As DataSet
-        Return ProductData.SelectProductBalance(pID)
+        Return ProductData.SelectProductBalance(pID, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     Public Shared Function SelectProductTransaction(ByVal pID As String, ByVal StoreNo As Integer, ByVal FromDate As Date, ByVal ToDate As Date) As DataSet
-        Return ProductData.SelectProductTransaction(pID, StoreNo, FromDate, ToDate)
+        Return ProductData.SelectProductTransaction(pID, StoreNo, FromDate, ToDate, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function GetSuppliersCompare(pID As String, ByVal FromDate As Date, ByVal ToDate As Date, ByVal StoreNo As Integer, ByVal WithTax As Integer) As DataSet
-        Return ProductData.GetSuppliersCompare(pID, FromDate, ToDate, StoreNo, WithTax)
+        Return ProductData.GetSuppliersCompare(pID, FromDate, ToDate, StoreNo, WithTax, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     ''' <summary>
     ''' SalePrice goes through as text, together with both descriptions.
@@ -729,11 +729,11 @@ Public Class Product
     ''' Takes no CompID or BranchID, unlike DeleteZeroCost.
     ''' </summary>
     Public Shared Function DeleteZeroQty()
-        Return ProductData.DeleteZeroQty()
+        Return ProductData.DeleteZeroQty(PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     Public Shared Function UpdateService(ByVal SrvVal As Double)
-        Return ProductData.UpdateService(SrvVal)
+        Return ProductData.UpdateService(SrvVal, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     ''' <summary>
@@ -777,7 +777,7 @@ Public Class Product
     ''' P_Barcod is an Integer here, while most barcode parameters in this class are strings.
     ''' </summary>
     Public Shared Function SelectQtyFromAlternative(ByVal P_Barcod As Integer) As DataTable
-        Return ProductData.SelectQtyFromAlternative(P_Barcod)
+        Return ProductData.SelectQtyFromAlternative(P_Barcod, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     Public Shared Function ExportToExcel2(ByVal CompanyIncludeTax As Boolean, ByVal SalePriceType As Integer, ByVal ScaleClass As Integer, ByVal CompID As Integer, ByVal BranchID As Integer) As DataTable
@@ -785,7 +785,7 @@ Public Class Product
     End Function
 
     Public Shared Function UpdatePrintInvoice(ByVal Invoice_No As String, ByVal point_No As String)
-        Return ProductData.UpdatePrintInvoice(Invoice_No, point_No)
+        Return ProductData.UpdatePrintInvoice(Invoice_No, point_No, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     Public Shared Function SelectProductCostInformationsToExcel(ByVal WithTax As Boolean, ByVal PriceType As Integer, ByVal ShowZeroQty As Boolean, ByVal CompID As Integer, ByVal BranchID As Integer, Optional ByVal Sub_CatNo As Integer = -1, Optional ByVal P_Cat_No As Integer = -1) As DataTable
@@ -826,10 +826,10 @@ Public Class Product
     ''' MasterStore defaults to False when the caller leaves it out.
     ''' </summary>
     Public Shared Function QtyInStore(ByVal P_SubCat_No As Integer, ByVal Cat_No As Integer, Optional ByVal MasterStore As Boolean = False) As DataSet
-        Return ProductData.QtyInStore(P_SubCat_No, Cat_No, MasterStore)
+        Return ProductData.QtyInStore(P_SubCat_No, Cat_No, MasterStore, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function AvaragP(ByVal Store As Integer, ByVal Barcod As String) As DataSet
-        Return ProductData.AvaragP(Store, Barcod)
+        Return ProductData.AvaragP(Store, Barcod, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
 
     End Function
     Public Shared Function QtyOneStore(ByVal Branch As Integer, ByVal D1 As Date, ByVal D2 As Date) As DataSet

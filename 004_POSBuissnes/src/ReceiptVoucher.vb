@@ -70,15 +70,15 @@ Public Class ReceiptVoucher
 
 
     Shared Function getReceiptVoucherYear(ByVal V_Year As Integer)
-        Return ReceiptVoucherData.getReceiptVoucherYear(V_Year)
+        Return ReceiptVoucherData.getReceiptVoucherYear(V_Year, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     Shared Function MonthReceipts(ByVal v_Year As Integer, ByVal v_month As Integer)
-        Return ReceiptVoucherData.MonthReceipts(v_Year, v_month)
+        Return ReceiptVoucherData.MonthReceipts(v_Year, v_month, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     Shared Function YearMonthDayReceipts(ByVal ReceiptDate As DateTime)
-        Return ReceiptVoucherData.YearMonthDayReceipts(ReceiptDate)
+        Return ReceiptVoucherData.YearMonthDayReceipts(ReceiptDate, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     ''' <summary>
@@ -101,10 +101,10 @@ Public Class ReceiptVoucher
                         ByVal FirstUser As Boolean, ByRef visibility As Boolean, ByVal RecVouchID As Integer, ByVal ToPoint As Boolean, ByVal PosNo As String,
                          ByVal UserNo As String, ByVal IsPremiums As Boolean)
 
-        Return ReceiptVoucherData.ModifyUser(RecVouchDate, ReceiptFrom, RecVouchVal, Statment, RecVouchType, BankNo, BankBrchNo, CheckNo, CheckDate, Deposite, FirstUser, visibility, RecVouchID, ToPoint, PosNo, UserNo, IsPremiums)
+        Return ReceiptVoucherData.ModifyUser(RecVouchDate, ReceiptFrom, RecVouchVal, Statment, RecVouchType, BankNo, BankBrchNo, CheckNo, CheckDate, Deposite, FirstUser, visibility, RecVouchID, ToPoint, PosNo, UserNo, IsPremiums, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Shared Function getReceiptVoucherDataByID(ByVal RecVouchID) As DataTable
-        Return ReceiptVoucherData.getReceiptVoucherDataByID(RecVouchID)
+        Return ReceiptVoucherData.getReceiptVoucherDataByID(RecVouchID, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Shared Function GetCustomers() As DataTable
         Return ReceiptVoucherData.GetCustomers()
@@ -135,13 +135,13 @@ Public Class ReceiptVoucher
         Return ReceiptVoucherData.getRecVouchInfoByDate()
     End Function
     Shared Function GetAllRecVouchInfo() As DataTable
-        Return ReceiptVoucherData.GetAllRecVouchInfo()
+        Return ReceiptVoucherData.GetAllRecVouchInfo(PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Shared Function DtRecVouchByDate() As DataTable
-        Return ReceiptVoucherData.DtRecVouchByDate()
+        Return ReceiptVoucherData.DtRecVouchByDate(PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Shared Function SelectLastSrl_ReceiptVouch() As Integer
-        Return ReceiptVoucherData.SelectLastSrl_ReceiptVouch()
+        Return ReceiptVoucherData.SelectLastSrl_ReceiptVouch(PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     Function SaveReceiptVoucher()
@@ -158,7 +158,7 @@ Public Class ReceiptVoucher
     ''' Same query as SelectLastSrl_ReceiptVouch; both names return the same value.
     ''' </summary>
     Shared Function GetLastSrl_ReceiptVoucher() As Integer
-        Return ReceiptVoucherData.SelectLastSrl_ReceiptVouch()
+        Return ReceiptVoucherData.SelectLastSrl_ReceiptVouch(PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     ''' <summary>
     ''' With ShowAllCustomers False, only customers with an invoice of payment type 7 are listed.
@@ -196,10 +196,10 @@ Optional ByVal IsDetails As Boolean = True)
     End Function
 
     Public Shared Function ReturnCreditInformation(ByVal Driver As Integer, ByVal SDate As Date, ByVal EDate As Date)
-        Return ReceiptVoucherData.ReturnCreditInformation(Driver, SDate, EDate)
+        Return ReceiptVoucherData.ReturnCreditInformation(Driver, SDate, EDate, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function ReturnReceiptInformation(ByVal Customer As Integer, ByVal FromDate As String, ByVal ToDate As String)
-        Return ReceiptVoucherData.ReturnReceiptInformation(Customer, FromDate, ToDate)
+        Return ReceiptVoucherData.ReturnReceiptInformation(Customer, FromDate, ToDate, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     ''' <summary>
@@ -304,13 +304,13 @@ Optional ByVal IsDetails As Boolean = True)
         Return ReceiptVoucherData.ReturnTotalPaymentAll(Driver)
     End Function
     Public Shared Function ReturnTotalDeposite(ByVal customer As Integer)
-        Return ReceiptVoucherData.ReturnTotalDeposite(customer)
+        Return ReceiptVoucherData.ReturnTotalDeposite(customer, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function ReturnReceiptInformationByDate(ByVal Customer As Integer, ByVal SDate As Date, ByVal EDate As Date)
         Return ReceiptVoucherData.ReturnReceiptInformationByDate(Customer, SDate, EDate)
     End Function
     Public Shared Function ReturnTotalDepositeByDate(ByVal customer As Integer, ByVal SDate As Date, ByVal EDate As Date)
-        Return ReceiptVoucherData.ReturnTotalDepositeByDate(customer, SDate, EDate)
+        Return ReceiptVoucherData.ReturnTotalDepositeByDate(customer, SDate, EDate, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function GetReminderCustomer(ByVal CustomerNo As Integer)
         Return ReceiptVoucherData.GetReminderCustomer(CustomerNo)
@@ -322,10 +322,10 @@ Optional ByVal IsDetails As Boolean = True)
         Return ReceiptVoucherData.ReturnReceiptVoucherByID(Receipt_Voucher_ID)
     End Function
     Public Shared Function ReturnCreditInformationprint(ByVal Driver As Integer, ByVal SDate As Date, ByVal EDate As Date)
-        Return ReceiptVoucherData.ReturnCreditInformationprint(Driver, SDate, EDate)
+        Return ReceiptVoucherData.ReturnCreditInformationprint(Driver, SDate, EDate, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function ReturnCustomerCreditInformationprint(ByVal CustomerNo As Integer, ByVal SDate As Date, ByVal EDate As Date)
-        Return ReceiptVoucherData.ReturnCustomerCreditInformationprint(CustomerNo, SDate, EDate)
+        Return ReceiptVoucherData.ReturnCustomerCreditInformationprint(CustomerNo, SDate, EDate, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
 

@@ -43,7 +43,7 @@ Public Class ReturnsProduct
             If IsOK = True Then
                 IsOK = ReturnsProductDataAcces.AddNew_SlaveReturnsProduct(Inv_No, dtInformation.Rows(j)("Barcode"), dtInformation.Rows(j)("ItemName"), dtInformation.Rows(j)("G_ID"), dtInformation.Rows(j)("Unit_No"), dtInformation.Rows(j)("Quantity"), dtInformation.Rows(j)("Services"), dtInformation.Rows(j)("P_Cost"), dtInformation.Rows(j)("Discount"), dtInformation.Rows(j)("Tax"), True, dtInformation.Rows(j)("SalePrice"), Line, ipoint_No, iBranch_No, dtInformation.Rows(j)("OfferPrice"), dtInformation.Rows(j)("OfferQty"))
                 dtSubMaterial.Rows.Clear()
-                dtSubMaterial = RelatedMaterialOfProductDataAcces.GetSubProduct(dtInformation.Rows(j)("P_ID"))
+                dtSubMaterial = RelatedMaterialOfProductDataAcces.GetSubProduct(dtInformation.Rows(j)("P_ID"), PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
                 If dtSubMaterial.Rows.Count > 0 Then
                     For z As Integer = 0 To dtSubMaterial.Rows.Count - 1
                         ' Component stock rises by its per-unit quantity times the returned
@@ -105,7 +105,7 @@ Public Class ReturnsProduct
                 If IsOK = True Then
                     IsOK = ReturnsProductDataAcces.AddNew_SlaveReturnsProduct(Inv_No, dtInformation.Rows(j)("Barcode"), dtInformation.Rows(j)("ItemName"), dtInformation.Rows(j)("G_ID"), dtInformation.Rows(j)("Unit_No"), dtInformation.Rows(j)("Quantity"), dtInformation.Rows(j)("Services"), dtInformation.Rows(j)("P_Cost"), dtInformation.Rows(j)("Discount"), dtInformation.Rows(j)("Tax"), True, dtInformation.Rows(j)("SalePrice"), Line, ipoint_No, iBranch_No, dtInformation.Rows(j)("OfferPrice"), dtInformation.Rows(j)("OfferQty"))
                     dtSubMaterial.Rows.Clear()
-                    dtSubMaterial = RelatedMaterialOfProductDataAcces.GetSubProduct(dtInformation.Rows(j)("P_ID"))
+                    dtSubMaterial = RelatedMaterialOfProductDataAcces.GetSubProduct(dtInformation.Rows(j)("P_ID"), PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
                     If dtSubMaterial.Rows.Count > 0 Then
                         For z As Integer = 0 To dtSubMaterial.Rows.Count - 1
                             ChangeQuantityDataAcces.IncreaseQuantityOfProductByBarCodeAndQuantity(dtSubMaterial.Rows(z)("Barcod_Altrat"), dtSubMaterial.Rows(z)("Quntity") * dtInformation.Rows(j)("Quantity"), iStore_No)

@@ -10,7 +10,7 @@ Imports System.Drawing
 ''' </summary>
 Public Class SalesReportMaker
     Public Shared Function GetSlave(HoldNo) As DataTable
-        Return SalesReportMakerDataAcces.GetSlave(HoldNo)
+        Return SalesReportMakerDataAcces.GetSlave(HoldNo, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     ''' <summary>
     ''' The optional filters default to -1 and are forwarded unchanged. HoldOrder takes the same
@@ -23,7 +23,7 @@ Public Class SalesReportMaker
 
 
     Public Shared Function dtGroupItemInformation() As DataTable
-        Return SalesReportMakerDataAcces.dtGroupItemInformation()
+        Return SalesReportMakerDataAcces.dtGroupItemInformation(PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     ''' <summary>
     ''' CompID and BranchID are Int16. A caller converting a larger value such as 40000 gets an
@@ -50,7 +50,7 @@ Public Class SalesReportMaker
         Return SalesReportMakerDataAcces.GetServerSales(_ConstrServer, OutletID, BranchID, CDate(DateFrom), CDate(DateTo), Barcode, Itemcode)
     End Function
     Public Shared Function dtAllEmplyInformation() As DataTable
-        Return SalesReportMakerDataAcces.dtAllEmplyInformation()
+        Return SalesReportMakerDataAcces.dtAllEmplyInformation(PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function dtAllCustomersInformation() As DataTable
         Return SalesReportMakerDataAcces.dtAllCustomersInformation()
@@ -59,7 +59,7 @@ Public Class SalesReportMaker
         Return SalesReportMakerDataAcces.dtAllPaymentsTypesInformation()
     End Function
     Public Shared Function dtAllPointInformation() As DataTable
-        Return SalesReportMakerDataAcces.dtAllPointInformation()
+        Return SalesReportMakerDataAcces.dtAllPointInformation(PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function dtAllProductsInformation(ByVal CompID As Integer, ByVal BranchID As Integer, Optional GroupID As Integer = -1) As DataTable
         Return SalesReportMakerDataAcces.dtAllProductsInformation(CompID, BranchID, GroupID)
@@ -167,12 +167,12 @@ Public Class SalesReportMaker
         If IsFullSearch = True Then
             Return SalesReportMakerDataAcces.FillMasterInvoicesFullSearch(TopInvoice, StartDate, EndDate, StarTime, EndTime, Cashier_No, Customer_No, payment_type_No, Item_Barcode, Sub_Cat_ID, Tax_Per, StartDiscount_Per, EndDiscount_Per, point_No, Order_Type, SortType, ViewAllPoints, NoinvoicePrinted)
         Else
-            Return SalesReportMakerDataAcces.FillMasterInvoicesQuickSearch(StartDate, EndDate, StarTime, EndTime, Cashier_No, Customer_No, payment_type_No, point_No, Order_Type, SortType, ViewAllPoints, BranchID)
+            Return SalesReportMakerDataAcces.FillMasterInvoicesQuickSearch(StartDate, EndDate, StarTime, EndTime, Cashier_No, Customer_No, payment_type_No, point_No, Order_Type, SortType, ViewAllPoints, BranchID, BranchID)
         End If
 
     End Function
     Public Shared Function GetLastInvoice(PointNo As Integer) As DataTable
-        Return SalesReportMakerDataAcces.GetLastInvoice(PointNo)
+        Return SalesReportMakerDataAcces.GetLastInvoice(PointNo, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function GetLastInvoiceBlack(PointNo As Integer, BranchID As Integer, CompID As Integer, BlackStart As Integer) As DataTable
         Return SalesReportMakerDataAcces.GetLastInvoiceBlack(PointNo, BranchID, CompID, BlackStart)
@@ -189,11 +189,11 @@ Public Class SalesReportMaker
 
     End Function
     Public Shared Function dtGetSumData(Invoice_No) As DataSet
-        Return SalesReportMakerDataAcces.dtGetSumData(Invoice_No)
+        Return SalesReportMakerDataAcces.dtGetSumData(Invoice_No, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     Public Shared Function GetISSelectSlaveTable(StartDate, EndDate) As DataSet
-        Return SalesReportMakerDataAcces.GetISSelectSlaveTable(StartDate, EndDate)
+        Return SalesReportMakerDataAcces.GetISSelectSlaveTable(StartDate, EndDate, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function dtGetSlaveInvInformation(Invoice_No As Object, point_No As Object, Optional sConditionTax As Object = "Select All", Optional sConditionItemBarcode As Object = "-1", Optional cbxAllInvoiceStatus As Object = False, Optional Sub_Cat_ID As Object = -1) As DataTable
         ' point_No moves after cbxAllInvoiceStatus in the data-layer call. Sub_Cat_ID is passed by
@@ -209,14 +209,14 @@ Public Class SalesReportMaker
     ''' queries use the integer -1.
     ''' </summary>
     Public Shared Function dtGetSlaveInvInformationRpt(Invoice_No As Object, WithTax As Object, Salepricetype As Object, point_No As Object, Optional sConditionTax As Object = "Select All", Optional sConditionItemBarcode As Object = "-1", Optional cbxAllInvoiceStatus As Object = False, Optional Sub_Cat_ID As Object = "-1") As DataTable
-        Return SalesReportMakerDataAcces.dtGetSlaveInvInformationRpt(Invoice_No, sConditionTax, sConditionItemBarcode, cbxAllInvoiceStatus, WithTax, Salepricetype, point_No, Sub_Cat_ID)
+        Return SalesReportMakerDataAcces.dtGetSlaveInvInformationRpt(Invoice_No, sConditionTax, sConditionItemBarcode, cbxAllInvoiceStatus, WithTax, Salepricetype, point_No, Sub_Cat_ID, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function dtGetSlaveInvInformationItem(Invoice_No) As DataTable
         Return SalesReportMakerDataAcces.dtGetSlaveInvInformationItem(Invoice_No)
     End Function
 
     Public Shared Function dtMasterInvoicesInformationByInvoiceNumber(Invoice_No, Invoice_No2) As DataTable
-        Return SalesReportMakerDataAcces.dtMasterInvoicesInformationByInvoiceNumber(Invoice_No, Invoice_No2)
+        Return SalesReportMakerDataAcces.dtMasterInvoicesInformationByInvoiceNumber(Invoice_No, Invoice_No2, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     ''' <summary>
     ''' Assigning the function name and then calling Exit Function returns that value, the same as
@@ -244,22 +244,22 @@ Public Class SalesReportMaker
         Return SalesReportMakerDataAcces.dtGetOrderType()
     End Function
     Public Shared Function dtallGroupsItemInformation() As DataTable
-        Return SalesReportMakerDataAcces.dtallGroupsItemInformation()
+        Return SalesReportMakerDataAcces.dtallGroupsItemInformation(PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function dtGetAllMasterWSInformation() As DataTable
         Return SalesReportMakerDataAcces.dtGetAllMasterWSInformation()
     End Function
     Public Shared Function dtAllMasterWastedAndSample(StartDate As Object, EndDate As Object, StarTime As Object, EndTime As Object, Cashier_No As Object, Item_Barcode As Object, Sub_Cat_ID As Object, Tax_Per As Object, Point_Number As Object, MasterWS_Type As Object) As DataTable
-        Return SalesReportMakerDataAcces.dtAllMasterWastedAndSample(StartDate, EndDate, StarTime, EndTime, Cashier_No, Item_Barcode, Sub_Cat_ID, Tax_Per, Point_Number, MasterWS_Type)
+        Return SalesReportMakerDataAcces.dtAllMasterWastedAndSample(StartDate, EndDate, StarTime, EndTime, Cashier_No, Item_Barcode, Sub_Cat_ID, Tax_Per, Point_Number, MasterWS_Type, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function dtGetSlaveWastedAndSampleInformation(Optional ByVal Master_No As Object = -1, Optional MasterWS_Type As Object = -1) As DataTable
-        Return SalesReportMakerDataAcces.dtGetSlaveWastedAndSampleInformation(Master_No, MasterWS_Type)
+        Return SalesReportMakerDataAcces.dtGetSlaveWastedAndSampleInformation(Master_No, MasterWS_Type, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function dtAllCostAndTotalPayment(StartDate As Object, EndDate As Object, StarTime As Object, EndTime As Object, Cashier_No As Object, Customer_No As Object, payment_type_No As Object, Item_Barcode As Object, Sub_Cat_ID As Object, Tax_Per As Object, StartDiscount_Per As Object, EndDiscount_Per As Object, point_No As Object, Optional Order_Type As Object = -1, Optional SortType As Object = "Invoice_No") As DataTable
         Return SalesReportMakerDataAcces.dtAllCostAndTotalPayment(StartDate, EndDate, StarTime, EndTime, Cashier_No, Customer_No, payment_type_No, Item_Barcode, Sub_Cat_ID, Tax_Per, StartDiscount_Per, EndDiscount_Per, point_No, Order_Type, SortType)
     End Function
     Public Shared Function dtAllMasterWastedAndSampleInformationForReport(StartDate As Object, EndDate As Object, StarTime As Object, EndTime As Object, Cashier_No As Object, Item_Barcode As Object, Sub_Cat_ID As Object, Tax_Per As Object, Point_Number As Object, MasterWS_Type As Object) As DataTable
-        Return SalesReportMakerDataAcces.dtAllMasterWastedAndSampleInformationForReport(StartDate, EndDate, StarTime, EndTime, Cashier_No, Item_Barcode, Sub_Cat_ID, Tax_Per, Point_Number, MasterWS_Type)
+        Return SalesReportMakerDataAcces.dtAllMasterWastedAndSampleInformationForReport(StartDate, EndDate, StarTime, EndTime, Cashier_No, Item_Barcode, Sub_Cat_ID, Tax_Per, Point_Number, MasterWS_Type, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     ''' <summary>
     ''' The four totals come back through the ByRef arguments. Pass variables: a literal or other
@@ -282,16 +282,16 @@ Public Class SalesReportMaker
     ''' also return Double.
     ''' </summary>
     Public Shared Function dtAllCostAndTotalValueOfReturnProductFoCustomers(CustNo As Object) As Double
-        Return SalesReportMakerDataAcces.dtAllCostAndTotalValueOfReturnProductFoCustomers(CustNo)
+        Return SalesReportMakerDataAcces.dtAllCostAndTotalValueOfReturnProductFoCustomers(CustNo, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function Get_SlaveInvoiceInfo(InvoiceNo As Object) As DataTable
-        Return SalesReportMakerDataAcces.Get_SlaveInvoiceInfo(InvoiceNo)
+        Return SalesReportMakerDataAcces.Get_SlaveInvoiceInfo(InvoiceNo, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function TotalValueOfReturnProductForCustomerWithoutTax(CustNo As Object) As Double
         Return SalesReportMakerDataAcces.TotalValueOfReturnProductForCustomerWithoutTax(CustNo)
     End Function
     Public Shared Function dtAllCostAndTotalValueOfReturnProductFoCustomersFromProducts(CustNo As Object) As Double
-        Return SalesReportMakerDataAcces.dtAllCostAndTotalValueOfReturnProductFoCustomersFromProducts(CustNo)
+        Return SalesReportMakerDataAcces.dtAllCostAndTotalValueOfReturnProductFoCustomersFromProducts(CustNo, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function dtAllCostAndTotalValueOfReturnProductFoCustomersByDatetime(CustNo As Object, StartDate, EndDate, StarTime, EndTime) As Double
         Return SalesReportMakerDataAcces.dtAllCostAndTotalValueOfReturnProductFoCustomersByDatetime(CustNo, StartDate, EndDate, StarTime, EndTime)
@@ -308,15 +308,15 @@ Public Class SalesReportMaker
     ''' </summary>
     Public Shared Function dtAllMasterReturnProducts1(StartDate As Object, EndDate As Object, PointName As Object, CashName As Object, StartTime As Object, EndTime As Object, GroupId As Object,
                                             ItemId As Object, CompanyIncludeTax As Object, SalePriceType As Object, Customer As Object)
-        Return SalesReportMakerDataAcces.dtAllMasterReturnProducts(StartDate, EndDate, PointName, CashName, StartTime, EndTime, GroupId, ItemId, CompanyIncludeTax, SalePriceType, Customer)
+        Return SalesReportMakerDataAcces.dtAllMasterReturnProducts(StartDate, EndDate, PointName, CashName, StartTime, EndTime, GroupId, ItemId, CompanyIncludeTax, SalePriceType, Customer, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     Public Shared Function dtAllSlaveReturnProducts(Master_No As Object, point_No As Object, CompanyIncludeTax As Object, PriceType As Object)
-        Return SalesReportMakerDataAcces.dtAllSlaveReturnProducts(Master_No, point_No, CompanyIncludeTax, PriceType)
+        Return SalesReportMakerDataAcces.dtAllSlaveReturnProducts(Master_No, point_No, CompanyIncludeTax, PriceType, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     Public Shared Function PrintAlternativeItema() As DataTable
-        Return SalesReportMakerDataAcces.PrintAlternativeItema()
+        Return SalesReportMakerDataAcces.PrintAlternativeItema(PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function dtAllInformationForAntieAnnes(StartDate As Object, EndDate As Object, StartTime As Object, EndTime As Object)
         Return SalesReportMakerDataAcces.dtAllInformationForAntieAnnes(StartDate, EndDate, StartTime, EndTime)
@@ -326,7 +326,7 @@ Public Class SalesReportMaker
         Exit Function
     End Function
     Public Shared Function Get_ReportOfBarcodAltrativ(StartDate, EndDate, CasherID, Point_Number, StarTime, EndTime, Sup_ID) As DataTable
-        Get_ReportOfBarcodAltrativ = SalesReportMakerDataAcces.SelectGet_ReportOfBarcodAltrativ(StartDate, EndDate, CasherID, Point_Number, StarTime, EndTime, Sup_ID)
+        Get_ReportOfBarcodAltrativ = SalesReportMakerDataAcces.SelectGet_ReportOfBarcodAltrativ(StartDate, EndDate, CasherID, Point_Number, StarTime, EndTime, Sup_ID, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
         Exit Function
     End Function
     ''' <summary>
@@ -334,11 +334,11 @@ Public Class SalesReportMaker
     ''' CompanyIncludeTax before CustomerTaxFree.
     ''' </summary>
     Public Shared Function PreGetAllInformationAboutTax(CompanyIncludeTax As Boolean, CustomerTaxFree As Boolean, Optional ByVal InvoiceID As String = "-1", Optional ByVal StartDate As String = "-1", Optional ByVal EndDate As String = "-1", Optional ByVal StarTime As String = ":", Optional ByVal EndTime As String = ":") As DataTable
-        PreGetAllInformationAboutTax = SalesReportMakerDataAcces.PreGetAllInformationAboutTax(InvoiceID, StartDate, EndDate, StarTime, EndTime, CompanyIncludeTax, CustomerTaxFree)
+        PreGetAllInformationAboutTax = SalesReportMakerDataAcces.PreGetAllInformationAboutTax(InvoiceID, StartDate, EndDate, StarTime, EndTime, CompanyIncludeTax, CustomerTaxFree, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
         Exit Function
     End Function
     Public Shared Function SelectGet_ReportOfProduct(StartDate, EndDate, Quantity, Sup_ID) As DataTable
-        SelectGet_ReportOfProduct = SalesReportMakerDataAcces.SelectGet_ReportOfProduct(StartDate, EndDate, Quantity, Sup_ID)
+        SelectGet_ReportOfProduct = SalesReportMakerDataAcces.SelectGet_ReportOfProduct(StartDate, EndDate, Quantity, Sup_ID, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
         Exit Function
     End Function
     Public Shared Function dtGetDifferPrice() As DataTable
@@ -376,23 +376,23 @@ Public Class SalesReportMaker
         Return SalesReportMakerDataAcces.printtaxreportNew(StartDate, EndDate, BranchNo)
     End Function
     Public Shared Function printPurchasestaxreportnew(StartDate As Date, EndDate As Date) As DataTable
-        Return SalesReportMakerDataAcces.printPurchasestaxreportNew(StartDate, EndDate)
+        Return SalesReportMakerDataAcces.printPurchasestaxreportNew(StartDate, EndDate, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function printZ2report(StartDate As Object, EndDate As Object, StartTime As Object, EndTime As Object, Capten_No As Object, Pno As Object) As DataTable
         Return SalesReportMakerDataAcces.printZ2report(StartDate, EndDate, StartTime, EndTime, Capten_No, Pno)
     End Function
     Public Shared Function printZDiscountreport(StartDate As Object, EndDate As Object, StartTime As Object, EndTime As Object, Capten_No As Object, Pno As Object) As DataTable
-        Return SalesReportMakerDataAcces.printZDiscountreport(StartDate, EndDate, StartTime, EndTime, Capten_No, Pno)
+        Return SalesReportMakerDataAcces.printZDiscountreport(StartDate, EndDate, StartTime, EndTime, Capten_No, Pno, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function SP_SupplierStatmentOfAccount(FromDate As Date, ToDate As Date, SupplierNo As Integer) As Data.DataTable
-        Return SalesReportMakerDataAcces.SP_SupplierStatmentOfAccount(FromDate, ToDate, SupplierNo)
+        Return SalesReportMakerDataAcces.SP_SupplierStatmentOfAccount(FromDate, ToDate, SupplierNo, PrintCrystalReport.r_BranchID)
     End Function
 
     Public Shared Function ZReadingAll(ByVal FromDate As Date, ByVal Todate As Date) As DataTable
         Return SalesReportMakerDataAcces.ZReadingAll(FromDate, Todate)
     End Function
     Public Shared Function SalesReport(ByVal FromDate As Object, ByVal Todate As Object, ByVal StarTime As Object, ByVal EndTime As Object) As DataTable
-        Return SalesReportMakerDataAcces.SalesReport(FromDate, Todate, StarTime, EndTime)
+        Return SalesReportMakerDataAcces.SalesReport(FromDate, Todate, StarTime, EndTime, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
 
     End Function
 
@@ -406,7 +406,7 @@ Public Class SalesReportMaker
         Return SalesReportMakerDataAcces.GetTestReport()
     End Function
     Public Shared Function dtGroupsInformation() As DataTable
-        Return SalesReportMakerDataAcces.dtGroupsInformation()
+        Return SalesReportMakerDataAcces.dtGroupsInformation(PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function dtProducts() As DataTable
         Return SalesReportMakerDataAcces.dtProducts()
@@ -421,7 +421,7 @@ Public Class SalesReportMaker
         Return SalesReportMakerDataAcces.SP_InvoicCust2(date1, date12, Cust, Type, CustomerGroups, BranchNo)
     End Function
     Public Shared Function SP_prodectWithSuppler(ByVal Main As Integer, ByVal Sub1 As Integer) As DataTable
-        Return SalesReportMakerDataAcces.SP_prodectWithSuppler(Main, Sub1)
+        Return SalesReportMakerDataAcces.SP_prodectWithSuppler(Main, Sub1, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     Public Shared Function UpdatePaymentByCustomers()
@@ -429,7 +429,7 @@ Public Class SalesReportMaker
 
     End Function
     Public Shared Function UpdatePayType(Invoice_No, PayType) As DataSet
-        Return SalesReportMakerDataAcces.UpdatePayType(Invoice_No, PayType)
+        Return SalesReportMakerDataAcces.UpdatePayType(Invoice_No, PayType, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
 
     End Function
 
@@ -549,7 +549,7 @@ Public Class SalesReportMaker
     End Function
 
     Public Shared Function PrintCheck(Pymnt_Vouch_ID As Integer) As DataTable
-        Return SalesReportMakerDataAcces.PrintCheck(Pymnt_Vouch_ID)
+        Return SalesReportMakerDataAcces.PrintCheck(Pymnt_Vouch_ID, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function GetBranches() As DataTable
         Return SalesReportMakerDataAcces.GetBranches()

@@ -200,7 +200,7 @@ Public Class SalesReport_CustomerCarsMaker
 
             ' The quick branch drops TopInvoice along with the item, category, tax and discount
             ' filters.
-            Return SalesReportMaker_CustomerCarsDataAcces.FillMasterInvoicesQuickSearch(StartDate, EndDate, StarTime, EndTime, Cashier_No, Customer_No, payment_type_No, point_No, Order_Type, SortType)
+            Return SalesReportMaker_CustomerCarsDataAcces.FillMasterInvoicesQuickSearch(StartDate, EndDate, StarTime, EndTime, Cashier_No, Customer_No, payment_type_No, point_No, Order_Type, SortType, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
 
 
         End If
@@ -215,7 +215,7 @@ Public Class SalesReport_CustomerCarsMaker
     Public Shared Function dtGetSlaveInvInformation(ByVal Invoice_No As Object, ByVal point_No As Object, Optional ByVal sConditionTax As Object = "Select All", Optional ByVal sConditionItemBarcode As Object = "-1", Optional ByVal cbxAllInvoiceStatus As Object = False, Optional ByVal Sub_Cat_ID As Object = -1) As DataTable
 
 
-        Return SalesReportMaker_CustomerCarsDataAcces.dtGetSlaveInvInformation(Invoice_No, sConditionTax, sConditionItemBarcode, cbxAllInvoiceStatus, point_No, "", "", Sub_Cat_ID)
+        Return SalesReportMaker_CustomerCarsDataAcces.dtGetSlaveInvInformation(Invoice_No, sConditionTax, sConditionItemBarcode, cbxAllInvoiceStatus, point_No, "", "", Sub_Cat_ID, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
 
     End Function
 

@@ -7,7 +7,7 @@ Public Class Scales
                                      ByVal RunPath As String, ByVal ConversionFactor As Double,
                                      ByVal ScaleWeight As Boolean, ByVal ScalePrice As Boolean,
                                      ByVal ScaleModel As Integer, ByVal HideFirstRow As Boolean)
-        Return POSDataAccess.ScalesData.AddScales(ClassType, ScaleName, ExportPath, RunPath, ConversionFactor, ScaleWeight, ScalePrice, ScaleModel, HideFirstRow)
+        Return POSDataAccess.ScalesData.AddScales(ClassType, ScaleName, ExportPath, RunPath, ConversionFactor, ScaleWeight, ScalePrice, ScaleModel, HideFirstRow, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     ''' <summary>
@@ -18,29 +18,29 @@ Public Class Scales
                                      ByVal RunPath As String, ByVal ConversionFactor As Double,
                                      ByVal ScaleWeight As Boolean, ByVal ScalePrice As Boolean,
                                      ByVal ScaleModel As Integer, ByVal HideFirstRow As Boolean)
-        Return POSDataAccess.ScalesData.UpdateScales(ClassType, ScaleName, ExportPath, RunPath, ConversionFactor, ScaleWeight, ScalePrice, ScaleModel, HideFirstRow)
+        Return POSDataAccess.ScalesData.UpdateScales(ClassType, ScaleName, ExportPath, RunPath, ConversionFactor, ScaleWeight, ScalePrice, ScaleModel, HideFirstRow, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     ''' <summary>
     ''' ClassType is the key used here and in SelectScaleSettings_ByID.
     ''' </summary>
     Public Shared Function DeleteScales(ByVal ClassType As Integer) As Integer
-        Return POSDataAccess.ScalesData.DeleteScales(ClassType)
+        Return POSDataAccess.ScalesData.DeleteScales(ClassType, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     Public Shared Function SelectAll_ScaleSettings() As DataTable
-        Return POSDataAccess.ScalesData.SelectAll_ScaleSettings()
+        Return POSDataAccess.ScalesData.SelectAll_ScaleSettings(PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function SelectScaleSettings_ByID(ByVal ClassType As Integer) As DataTable
-        Return POSDataAccess.ScalesData.SelectScaleSettings_ByID(ClassType)
+        Return POSDataAccess.ScalesData.SelectScaleSettings_ByID(ClassType, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
 
     Public Shared Function SelectAll_ScaleCat() As DataTable
-        Return POSDataAccess.ScalesData.SelectAll_ScaleCat()
+        Return POSDataAccess.ScalesData.SelectAll_ScaleCat(PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     Public Shared Function GetChangeScaleId() As Integer
-        Return POSDataAccess.ScalesData.GetChangeScaleId()
+        Return POSDataAccess.ScalesData.GetChangeScaleId(PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 End Class

@@ -116,22 +116,22 @@ Public Class Store
     ''' Takes no company ID, so only the listed fields are sent for update.
     ''' </summary>
     Public Shared Function ModifyStore(ByVal storeID As Integer, ByVal storeAName As String, ByVal storeEName As String, ByVal storeAddress As String, ByVal storePhone1 As String, ByVal storePhone2 As String, ByVal storeNotes As String, ByVal SalesStore As Boolean, ByVal PurchasesStore As Boolean, ByVal CostAccount As String, ByVal BranchNo As String)
-        Return StoreData.UpdateStore(storeID, storeAName, storeEName, storeAddress, storePhone1, storePhone2, storeNotes, SalesStore, PurchasesStore, CostAccount, BranchNo)
+        Return StoreData.UpdateStore(storeID, storeAName, storeEName, storeAddress, storePhone1, storePhone2, storeNotes, SalesStore, PurchasesStore, CostAccount, BranchNo, BranchNo)
     End Function
 
     Public Shared Function RemoveStore(ByVal storeID As Integer)
-        Return StoreData.DeleteStore(storeID)
+        Return StoreData.DeleteStore(storeID, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     Public Shared Function SelectAll_CategoriesInformations() As DataSet
-        Return StoreData.SelectAll_CategoriesInformations()
+        Return StoreData.SelectAll_CategoriesInformations(PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     Public Shared Function SelectAll_CategoriesInformationsByID(M_No As Integer) As DataSet
         ' Copied on every call, so the data layer sees the value current at call time. Any value
         ' set on StoreData.IsScale directly is overwritten here.
         StoreData.IsScale = IsScale
-        Return StoreData.SelectAll_CategoriesInformationsByID(M_No)
+        Return StoreData.SelectAll_CategoriesInformationsByID(M_No, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     Public Shared Function SelectAll_MainCategoriesInformations(CompID As Integer, BranchID As Integer) As DataSet
@@ -184,10 +184,10 @@ Public Class Store
     End Function
 
     Public Shared Function GetStoreInformations_ByID(ByVal storeID As Integer) As DataSet
-        Return StoreData.SelectStoreInformations_ByID(storeID)
+        Return StoreData.SelectStoreInformations_ByID(storeID, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function GetLastSrl_Store() As Integer
-        Return StoreData.SelectLastSrl_Store()
+        Return StoreData.SelectLastSrl_Store(PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     Public Shared Function CheckChild(StoreID As Integer) As Integer
@@ -202,12 +202,12 @@ Public Class Store
     End Function
 
     Public Shared Function SelectStorePur() As DataSet
-        Return StoreData.SelectStorePur
+        Return StoreData.SelectStorePur(PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
 
     Public Shared Function GetAll_StoreInformationsBySalesStore(StoreID As Integer) As DataTable
-        Return StoreData.GetAll_StoreInformationsBySalesStore(StoreID)
+        Return StoreData.GetAll_StoreInformationsBySalesStore(StoreID, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     Public Shared Function SelectPurchaseStore(BranchNo As Integer, CompID As Integer) As Integer

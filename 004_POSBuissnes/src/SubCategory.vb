@@ -178,7 +178,7 @@ Public Class SubCategory
     ''' the caller passes.
     ''' </summary>
     Public Shared Function GetAll_SubCategoryInformationsFromInvoice(ByVal InvoiceNumber, ByVal PosNo) As DataTable
-        Return SubCategoryData.GetAll_SubCategoryInformationsFromInvoice(InvoiceNumber, PosNo)
+        Return SubCategoryData.GetAll_SubCategoryInformationsFromInvoice(InvoiceNumber, PosNo, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function SelectSubCategoryInformations_ByMainCatID_FormSubCat(ByVal MainCatID As Integer, CompId As Integer, BranchId As Integer) As DataSet
         Return SubCategoryData.SelectSubCategoryInformations_ByMainCatID_FormSubCat(MainCatID, CompId, BranchId)

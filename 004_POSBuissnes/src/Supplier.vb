@@ -156,21 +156,21 @@ Public Class Supplier
     ''' constructor are not part of this call.
     ''' </summary>
     Public Function SaveSupplier()
-        Return SupplierData.AddSupplier(_SupID, _SupName, _SupAddress, _SupPhone1, _SupPhone2, _SupFax, _SupEmail, _Notes, _ContactName, _ContactSSN, _ContactMobile, _ContactEmail, _DebtRoof, _UnderTax, _TaxNumber, _ShowUnbiddenValue, _DebtCount, _Acc)
+        Return SupplierData.AddSupplier(_SupID, _SupName, _SupAddress, _SupPhone1, _SupPhone2, _SupFax, _SupEmail, _Notes, _ContactName, _ContactSSN, _ContactMobile, _ContactEmail, _DebtRoof, _UnderTax, _TaxNumber, _ShowUnbiddenValue, _DebtCount, _Acc, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     ''' <summary>
     ''' Takes no Acc value, so the account code is not among the fields sent for update.
     ''' </summary>
     Public Shared Function ModifySupplier(ByVal supID As Integer, ByVal supName As String, ByVal supAddress As String, ByVal supPhone1 As String, ByVal supPhone2 As String, ByVal supFax As String, ByVal supEmail As String, ByVal notes As String, ByVal contractName As String, ByVal contactSSN As String, ByVal contractMobile As String, ByVal contactEmail As String, DebtRoof As Double, UnderTax As Boolean, TaxNumber As String, ShowUnbiddenValue As Integer, ByVal DebtCount As Integer)
-        Return SupplierData.UpdateSupplier(supID, supName, supAddress, supPhone1, supPhone2, supFax, supEmail, notes, contractName, contactSSN, contractMobile, contactEmail, DebtRoof, UnderTax, TaxNumber, ShowUnbiddenValue, DebtCount)
+        Return SupplierData.UpdateSupplier(supID, supName, supAddress, supPhone1, supPhone2, supFax, supEmail, notes, contractName, contactSSN, contractMobile, contactEmail, DebtRoof, UnderTax, TaxNumber, ShowUnbiddenValue, DebtCount, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     Public Shared Function RemoveSupplier(ByVal supID As Integer)
-        Return SupplierData.DeleteSupplier(supID)
+        Return SupplierData.DeleteSupplier(supID, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     Public Shared Function GetAll_SupplierInformations(ByVal SupType As String) As DataSet
-        Return SupplierData.SelectAll_SupplierInformations(SupType)
+        Return SupplierData.SelectAll_SupplierInformations(SupType, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     Public Shared Function GetSupplierInformations_BySupNm(ByVal SupNm As String) As DataSet
@@ -210,14 +210,14 @@ Public Class Supplier
     End Function
 
     Public Shared Function GetSupplierInformations_ByID(ByVal supID As Integer) As DataSet
-        Return SupplierData.SelectSupplierInformations_ById(supID)
+        Return SupplierData.SelectSupplierInformations_ById(supID, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function SelectSupplierInformations_ByIDAcc(ByVal supID As Integer) As DataTable
         Return SupplierData.SelectSupplierInformations_ByIDAcc(supID)
     End Function
 
     Public Shared Function GetLastSrl_Supplier(IsExternalSupplier As Boolean) As Integer
-        Return SupplierData.SelectLastSrl_Supplier(IsExternalSupplier)
+        Return SupplierData.SelectLastSrl_Supplier(IsExternalSupplier, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function GetSupplierVistDays_ByID(ByVal supID As Integer) As DataTable
         Return SupplierData.GetSupplierVistDays_ByID(supID)
@@ -227,7 +227,7 @@ Public Class Supplier
     ''' and callers must pass them in the same order. All parameters are untyped.
     ''' </summary>
     Public Shared Function bUpdateVistDaysOfSupplier(ByVal Sup_ID, bSaturday, bSunday, bMonday, bThursday, bTuesday, bWednesday, bFriday, bAllDays) As Boolean
-        Return SupplierData.bUpdateVistDaysOfSupplier(Sup_ID, bSaturday, bSunday, bMonday, bThursday, bTuesday, bWednesday, bFriday, bAllDays)
+        Return SupplierData.bUpdateVistDaysOfSupplier(Sup_ID, bSaturday, bSunday, bMonday, bThursday, bTuesday, bWednesday, bFriday, bAllDays, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function bInsertVistDaysOfSupplier(ByVal Sup_ID, bSaturday, bSunday, bMonday, bThursday, bTuesday, bWednesday, bFriday, bAllDays) As Boolean
         Return SupplierData.bInsertVistDaysOfSupplier(Sup_ID, bSaturday, bSunday, bMonday, bThursday, bTuesday, bWednesday, bFriday, bAllDays)
