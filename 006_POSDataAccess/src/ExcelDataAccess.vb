@@ -13,7 +13,7 @@ Public Class ExcelDataAccess
         Dim typeC As String
         Dim numberColumn As Integer
         Dim sqlStr As New SqlCommand
-        Dim cn = New SqlConnection(sqlH.ConStr)
+        Dim cn = New SqlConnection(ConStr)
         Try
 
             Using connection As OleDb.OleDbConnection = New OleDb.OleDbConnection(OLED)
@@ -22,7 +22,7 @@ Public Class ExcelDataAccess
 
                 Command.Fill(MyDataSet)
 
-                Dim sqlConStr As String = sqlH.ConStr
+                Dim sqlConStr As String = ConStr
                 cn.Open()
                 sqlcreatTemp = "IF  EXISTS (SELECT * FROM sys.objects WHERE object_id = OBJECT_ID(N'[dbo].[TempTable]') AND type in (N'U')) DROP TABLE [dbo].[TempTable]"
                 sqlcreatTemp += "BEGIN "
@@ -86,7 +86,7 @@ Public Class ExcelDataAccess
 
         Dim da As New DataSet
         Dim s As DataSet
-        Dim cnn As New SqlConnection(sqlH.ConStr)
+        Dim cnn As New SqlConnection(ConStr)
         Dim cmd As New SqlClient.SqlCommand
         With cmd
             .Connection = cnn
@@ -103,7 +103,7 @@ Public Class ExcelDataAccess
 
         Dim da As New DataSet
         Dim s As DataSet
-        Dim cnn As New SqlConnection(sqlH.ConStr)
+        Dim cnn As New SqlConnection(ConStr)
         Dim cmd As New SqlClient.SqlCommand
         Dim safeTableName As String = ""
         If TableName IsNot Nothing Then

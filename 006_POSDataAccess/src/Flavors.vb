@@ -150,7 +150,7 @@ inner join products P on P.P_ID=F.P_ID and P.CompID=F.CompID and P.BranchID=F.Br
     Public Function FlavorGetMaxNo(ByVal TabelName As String, ByVal FeildName As String, ByVal WhereSatement As String, ByVal CompID As Integer, ByVal BranchID As Integer)
         Dim MyReturn
         Try
-            MyReturn = POSBuissnes.GMod.GetMaxNo(TabelName, FeildName, WhereSatement, CompID, BranchID)
+            MyReturn = GMod.GetMaxNo(TabelName, FeildName, WhereSatement, CompID, BranchID)
         Catch ex As Exception
             MyReturn = SaveType.RetarnError
         End Try

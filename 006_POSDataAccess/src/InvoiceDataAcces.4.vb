@@ -355,7 +355,7 @@ Partial Public Class InvoiceDataAcces
     ''' </summary>
     Public Shared Function Get_DtInvoiceSlaveInfoByPorductId(ByVal InvoiceId As Integer, ByVal barcode As String, ByVal BranchId As Integer) As DataTable
 
-        Dim cn As New SqlClient.SqlConnection(SharedModule.get_ConStr(False))
+        Dim cn As New SqlClient.SqlConnection(SharedModule.ConStr(False))
         Dim da As New SqlClient.SqlDataAdapter
         Dim MyTable As New DataTable
         Dim Sql As String = ""
@@ -383,7 +383,7 @@ Partial Public Class InvoiceDataAcces
     ''' Nothing, not an empty table.
     ''' </summary>
     Public Shared Function GetInvoiceMasterReturnInformationByInvNO(ByVal invoiceNo As Integer, ByVal CompID As Integer, ByVal BranchID As Integer) As DataTable
-        Dim cn As New SqlClient.SqlConnection(SharedModule.get_ConStr(False))
+        Dim cn As New SqlClient.SqlConnection(SharedModule.ConStr(False))
         Dim cmd As New SqlClient.SqlCommand
         Dim ad As New SqlClient.SqlDataAdapter
         Dim Sql = ""
@@ -410,7 +410,7 @@ Partial Public Class InvoiceDataAcces
     ''' Returns the return-line rows for invoiceNo in the branch. On error it returns Nothing.
     ''' </summary>
     Public Shared Function GetInvoiceSlaveReturnInformationByInvNO(ByVal invoiceNo As Integer, ByVal CompID As Integer, ByVal BranchID As Integer) As DataTable
-        Dim cn As New SqlClient.SqlConnection(SharedModule.get_ConStr(False))
+        Dim cn As New SqlClient.SqlConnection(SharedModule.ConStr(False))
         Dim cmd As New SqlClient.SqlCommand
         Dim ad As New SqlClient.SqlDataAdapter
         Dim Sql = ""
@@ -436,7 +436,7 @@ Partial Public Class InvoiceDataAcces
     ''' converts to 0.
     ''' </summary>
     Public Shared Function Get_ReturnInvcoiceNo(ByVal invoiceNo As Integer, ByVal CompID As Integer, ByVal BranchID As Integer) As Integer
-        Dim cn As New SqlClient.SqlConnection(SharedModule.get_ConStr(False))
+        Dim cn As New SqlClient.SqlConnection(SharedModule.ConStr(False))
         Dim cmd As New SqlClient.SqlCommand
         Dim cmdText As String = ""
         Dim Number As Integer = 0

@@ -435,6 +435,7 @@ Partial Public Class ProductData
     ''' until it is reset to 0.
     ''' </summary>
     Public Shared Property Cat_ID As Integer
+    Public Shared Property SubCatID As Integer
     ''' <summary>
     ''' Lists scale items (IsScale = 1). CompID and BranchID default to 1 when omitted.
     ''' </summary>

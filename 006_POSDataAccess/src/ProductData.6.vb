@@ -11,7 +11,7 @@ Partial Public Class ProductData
     ''' below, while the raw string is what goes to SQL.
     ''' </summary>
     Public Shared Function UpdateQtyAndCostProduct(ByVal BarCode As String, ByVal Qty As String, ByVal FromStoreNo As Integer, ByVal ToStoreNo As Integer, ByVal CompID As Integer, ByVal BranchID As Integer, Optional ByVal lastcost As Double = 0, Optional ByVal LowerCost As Double = 0, Optional ByVal HeightCost As Double = 0, Optional ByVal P_Cost As Double = 0)
-        Dim DBcon As New SqlClient.SqlConnection(get_ConStr(False))
+        Dim DBcon As New SqlClient.SqlConnection(ConStr(False))
         Dim sqlComFrom As New SqlClient.SqlCommand
         Dim sqlComTo As New SqlClient.SqlCommand
 
@@ -164,7 +164,7 @@ Partial Public Class ProductData
     End Function
 
     Public Shared Function GetMin(ByVal FromDate1, ByVal BranchNo) As DataTable
-        Dim con As New SqlClient.SqlConnection(get_ConStr(False))
+        Dim con As New SqlClient.SqlConnection(ConStr(False))
         Dim sCode As New SqlClient.SqlCommand
         Dim DPU As New SqlClient.SqlDataAdapter
         Dim DTT As New DataTable
@@ -192,7 +192,7 @@ Partial Public Class ProductData
         End Try
     End Function
     Public Shared Function CheckBarcode(ByVal Bacode As String, ByVal CompID As Integer, ByVal BranchID As Integer) As DataTable
-        Dim DBcon As New SqlClient.SqlConnection(get_ConStr(False))
+        Dim DBcon As New SqlClient.SqlConnection(ConStr(False))
         Dim sqlComCount As New SqlClient.SqlCommand
         Dim sqlDACount As New SqlClient.SqlDataAdapter
         Dim DBTCount As New DataTable
@@ -218,7 +218,7 @@ Partial Public Class ProductData
         End Try
     End Function
     Public Shared Function GetMax(ByVal ToDate, ByVal BranchNo) As DataTable
-        Dim con As New SqlClient.SqlConnection(get_ConStr(False))
+        Dim con As New SqlClient.SqlConnection(ConStr(False))
         Dim sCode As New SqlClient.SqlCommand
         Dim DPU As New SqlClient.SqlDataAdapter
         Dim DTT As New DataTable
@@ -246,7 +246,7 @@ Partial Public Class ProductData
     End Function
 
     Public Shared Function ReturnTax(ByVal P_Tax As Decimal) As DataTable
-        Dim con As New SqlClient.SqlConnection(get_ConStr(False))
+        Dim con As New SqlClient.SqlConnection(ConStr(False))
         Dim sCode As New SqlClient.SqlCommand
         Dim dguPelnerel As New SqlClient.SqlDataAdapter
         Dim DTT As New DataTable
@@ -271,7 +271,7 @@ Partial Public Class ProductData
     End Function
     Public Shared Function UpdateProductBYbarcodAltrativ(ByVal p_BarCode As String, ByVal P_Current_Qnty As Double, _
                                                          ByVal P_Cost As Double, ByVal CompID As Integer, ByVal BranchID As Integer)
-        Dim DBcon As New SqlClient.SqlConnection(get_ConStr(False))
+        Dim DBcon As New SqlClient.SqlConnection(ConStr(False))
         Dim sqlComUpdateProduct As New SqlClient.SqlCommand
         sqlComUpdateProduct.Connection = DBcon
         ' Sets absolute quantity and cost rather than adding to them, and matches on P_Barcode
@@ -292,7 +292,7 @@ Partial Public Class ProductData
     End Function
     Public Shared Function UpdateProductBYbarcodAltrativStore(ByVal p_BarCode As String, ByVal P_Current_Qnty As Double, _
                                                          ByVal P_Cost As Double, ByVal StoreNo As Integer, ByVal CompID As Integer, ByVal BranchID As Integer)
-        Dim DBcon As New SqlClient.SqlConnection(get_ConStr(False))
+        Dim DBcon As New SqlClient.SqlConnection(ConStr(False))
         Dim sqlComUpdateProduct As New SqlClient.SqlCommand
         sqlComUpdateProduct.Connection = DBcon
         ' Absolute values here too. A product with no MultiStoreQuantity row for this store is not
@@ -322,7 +322,7 @@ Partial Public Class ProductData
     ''' </summary>
     Public Shared Function AddEncryptProduct(ByVal P_ID As String, ByVal P_Price3 As Double, ByVal Qty2 As Double, ByVal Qty3 As Double, ByVal CompID As Integer, ByVal BranchID As Integer)
         Dim ReturnValue As Integer
-        Dim EncryptProductCon As New SqlClient.SqlConnection(get_ConStr(False))
+        Dim EncryptProductCon As New SqlClient.SqlConnection(ConStr(False))
         Dim AddEncryptProductCom As New SqlClient.SqlCommand
         AddEncryptProductCom.Connection = EncryptProductCon
         AddEncryptProductCom.CommandText = "INSERT INTO ActionUser (IString, INumber,INumber2,INumber4,CompID,BranchID) VALUES (@PID,@Price3,@Qty2,@Qty3,@CompID,@BranchID)"
@@ -358,7 +358,7 @@ Partial Public Class ProductData
     ''' transaction, so a failed flavour copy does not undo the product copy.
     ''' </summary>
     Public Shared Function InsertProductsWhithRelated(ByVal MainBarcodeNo, ByVal MaxBarcodeNo, ByVal P_ADesc, ByVal P_EDesc)
-        Dim Con As New SqlClient.SqlConnection(get_ConStr(False))
+        Dim Con As New SqlClient.SqlConnection(ConStr(False))
         Dim Command As New SqlClient.SqlCommand
         Command.Connection = Con
         ' This insert has no column list, so the select must name every Products column in the
@@ -465,7 +465,7 @@ Partial Public Class ProductData
     End Function
     Public Shared Function UpdateEncryptProduct(ByVal P_ID As String, ByVal P_Price3 As Double, ByVal Qty2 As Double, ByVal Qty3 As Double, ByVal CompID As Integer, ByVal BranchID As Integer)
         Dim ReturnValue As Integer
-        Dim EncryptProductCon As New SqlClient.SqlConnection(get_ConStr(False))
+        Dim EncryptProductCon As New SqlClient.SqlConnection(ConStr(False))
         Dim UpdateEncryptProductCom As New SqlClient.SqlCommand
         UpdateEncryptProductCom.Connection = EncryptProductCon
         ' Updates only when exactly one row matches. With no match, and also with two or more, a
@@ -501,7 +501,7 @@ Partial Public Class ProductData
     ''' are untyped, so P_ID is handed to Encrypt as given.
     ''' </summary>
     Public Shared Function GetEncryptProducts(ByVal P_ID, CompID, BranchID) As DataTable
-        Dim EncryptProduct As New SqlClient.SqlConnection(get_ConStr(False))
+        Dim EncryptProduct As New SqlClient.SqlConnection(ConStr(False))
         Dim EncryptProductCom As New SqlClient.SqlCommand
         Dim dt As New DataTable
         Dim ADT As New SqlClient.SqlDataAdapter

@@ -348,8 +348,8 @@ where P_ID = @BarcodeNo and CompID = @CompID and BranchID=@BranchID"
     ''' </summary>
     Public Shared Function ChangeProductInformationOnOpenConniction(ByVal NewQty As Double, ByVal lastCost As Double,
                                                                     ByVal P_Barcode As String, ByVal StoreNo As Integer, ByRef oSqlConnection As _
-                                          SqlConnection, ByVal SalePriceType As Integer, ByVal BranchNo As Integer, ByVal CS As String, Optional ByVal Pv_SToreNo = Nothing,
-                                                                    Optional ByVal LastCostEqualPCost = 0, Optional ByVal pcostValue As Double = 0, Optional ByVal Purchase_No As Integer = 0, Optional ByVal CompID As Integer = 1) As Boolean
+                                          SqlConnection, ByVal SalePriceType As Integer, ByVal BranchNo As Integer, ByVal CS As String, Optional ByVal Pv_SToreNo As Object = Nothing,
+                                                                    Optional ByVal LastCostEqualPCost As Object = 0, Optional ByVal pcostValue As Double = 0, Optional ByVal Purchase_No As Integer = 0, Optional ByVal CompID As Integer = 1) As Boolean
         oSqlCommand = New SqlCommand
         ' The same last cost seeds lastcost, LowerCost, HeightCost and P_Cost of a new row.
         oSqlCommand.CommandText = "IF (SELECT COUNT(*) FROM MultiStoreQuantity WHERE StoreNo = @StoreNo And ProductNo = @ProductNo and MultiStoreQuantity.BranchID  = @BranchNo and MultiStoreQuantity.CompID =@CompID) <=  0 BEGIN

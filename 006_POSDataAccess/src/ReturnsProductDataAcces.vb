@@ -18,7 +18,7 @@ Public Class ReturnsProductDataAcces
         ' they match the server's time zone, not the till's. PointValue is always written as 0.
         returnCommand.CommandText = " INSERT INTO MasterReturnsProduct  (Master_No, Return_Date, Return_Time, Cashier_No, point_No, Company_No, Branch_No, Store_No,ReferanceInvoiceNo,CustomerNo,PayType,CardType,PointValue) " +
                 " VALUES     (@Master_No,CONVERT(Date,SYSDATETIME()),SYSDATETIME(),@Cashier_No,@point_No,@Company_No,@Branch_No,@Store_No,@ReferanceInvoiceNo,@CustomerNo,@PayType,@CardType,@PointValue)"
-        Dim co As New SqlConnection(get_ConStr(False))
+        Dim co As New SqlConnection(ConStr(False))
         returnCommand.Connection = co
         Dim retVal As Boolean = 0
         returnCommand.Parameters.AddWithValue("@Master_No", Master_No)
@@ -60,7 +60,7 @@ Public Class ReturnsProductDataAcces
     Public Shared Function AddNew_SlaveReturnsProduct(ByVal Slave_No, ByVal iItem_Barcode, ByVal iPtoducts_Desc, ByVal Sub_Cat_ID, ByVal iUnit_Price, ByVal iQty, ByVal iService_Per,
                                                       ByVal iItem_Cost, ByVal iDiscount_Per, ByVal iTax_Per, ByVal iserial, ByVal Sell_Price, ByVal IndexRow, ByVal PosNo, ByVal BranchNo, ByVal OfferPrice, ByVal OfferQty) As Boolean
         Dim cmd As New SqlCommand
-        Dim oCon As New SqlConnection(get_ConStr(False))
+        Dim oCon As New SqlConnection(ConStr(False))
         cmd.CommandText = "INSERT INTO SlaveReturnsProduct  (Slave_No,PosNo,BranchNo, Item_Barcode, Unit_Price, Qty, Item_Cost, Discount_Per, Tax_Per, serial, Ptoducts_Desc, Service_Per, Sub_Cat_ID, Sell_Price, IndexRow,OfferPrice,OfferQty) " +
                 " VALUES (@Slave_No,@PosNo,@BranchNo,@Item_Barcode,@Unit_Price,@Qty,@Item_Cost,@Discount_Per,@Tax_Per,@serial,@Ptoducts_Desc,@Service_Per,@Sub_Cat_ID,@Sell_Price,@IndexRow,@OfferPrice,@OfferQty)"
 
@@ -105,7 +105,7 @@ Public Class ReturnsProductDataAcces
         Dim ret As Integer
         Dim cmd As New SqlCommand
         cmd.CommandText = "SELECT MAX(Master_No) AS MaxMaster FROM  MasterReturnsProduct"
-        Dim oCon As New SqlConnection(get_ConStr(False))
+        Dim oCon As New SqlConnection(ConStr(False))
         cmd.Connection = oCon
 
         Try
@@ -133,7 +133,7 @@ Public Class ReturnsProductDataAcces
         Dim cmd As New SqlCommand
         cmd.CommandText = "SELECT Payment_type_no FROM Masterinvoice WHERE  invoice_no = @Inv_no"
         cmd.Parameters.AddWithValue("@Inv_no", Inv_no)
-        Dim oCon As New SqlConnection(get_ConStr(False))
+        Dim oCon As New SqlConnection(ConStr(False))
         cmd.Connection = oCon
 
         Try
@@ -161,7 +161,7 @@ Public Class ReturnsProductDataAcces
     Public Shared Function DeletVisitorNo(ByVal Slave_No) As Boolean
 
         Dim cmd As New SqlCommand
-        Dim oCon As New SqlConnection(get_ConStr(False))
+        Dim oCon As New SqlConnection(ConStr(False))
         cmd.CommandText = " update MasterInvoice set VisitorNo=0 where Invoice_No=@Slave_No "
         cmd.Connection = oCon
         cmd.Parameters.AddWithValue("@Slave_No", Slave_No)
@@ -187,7 +187,7 @@ Public Class ReturnsProductDataAcces
     ''' </summary>
     Public Shared Function Get_InfoReturnProductMaster(InvoiceId As Integer) As DataTable
 
-        Dim oCon As New SqlConnection(get_ConStr(False))
+        Dim oCon As New SqlConnection(ConStr(False))
 
         Dim banksDa As New SqlDataAdapter
         Dim banksDt = New DataTable
@@ -223,7 +223,7 @@ Public Class ReturnsProductDataAcces
     ''' </summary>
     Public Shared Function Get_InfoReturnProductSlave(ByVal invoiceId As Integer) As DataTable
 
-        Dim oCon As New SqlConnection(get_ConStr(False))
+        Dim oCon As New SqlConnection(ConStr(False))
 
         Dim banksDa As New SqlDataAdapter
         Dim banksDt = New DataTable

@@ -369,7 +369,7 @@ AND SlaveReturnsProduct.PosNo = MasterReturnsProduct.point_No
         If payment_type_No <> -1 AndAlso Not payment_type_No.Equals(DBNull.Value) Then
             ' Tax_Free does not match on payment_type_No. It selects invoices that carry a
             ' tax-free card number.
-            If payment_type_No <> SalesReportMakerDataAcces.PaymentsTypes.Tax_Free Then
+            If payment_type_No <> SalesReportMaker_CustomerCarsDataAcces.PaymentsTypes.Tax_Free Then
                 SqlStr = SqlStr & " AND (MasterInvoice.payment_type_No = @payment_type_No) "
                 cmd.Parameters.AddWithValue("@payment_type_No", payment_type_No)
             Else

@@ -278,7 +278,7 @@ Partial Public Class SalesReportMakerDataAcces
             If payment_type_No.Equals(DBNull.Value) = False Then
                 ' The tax-free payment type is not matched by number. It selects any invoice that
                 ' carries a tax-free card number, whatever its payment_type_No is.
-                If payment_type_No <> PaymentsTypes.Tax_Free Then
+                If payment_type_No <> SalesReportMaker_CustomerCarsDataAcces.PaymentsTypes.Tax_Free Then
                     Str = Str + " AND (MasterInvoice.payment_type_No = @payment_type_No) "
                     comm.Parameters.AddWithValue("@payment_type_No", payment_type_No)
                 Else

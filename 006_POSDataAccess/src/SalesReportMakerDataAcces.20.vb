@@ -5,7 +5,7 @@ Partial Public Class SalesReportMakerDataAcces
     ''' and the net after returns. Days without an invoice in the window produce no row, even if
     ''' they had returns.
     ''' </summary>
-    Public Shared Function SalesReport(ByVal FromDate As Object, ByVal Todate As Object, StarTime, EndTime, ByVal CompID As Object, BranchID As Object) As DataTable
+    Public Shared Function SalesReport(ByVal FromDate As Object, ByVal Todate As Object, StarTime As Object, EndTime As Object, ByVal CompID As Object, BranchID As Object) As DataTable
         Dim MainConnection As New SqlClient.SqlConnection(ConStr)
         Dim SqlComm As New SqlClient.SqlCommand
         Dim SqlDa As New SqlClient.SqlDataAdapter
@@ -89,7 +89,7 @@ FROM MasterInvoice WHERE MasterInvoice.Company_No = @CompID and MasterInvoice.Br
     ''' The same per-day sales, returns and net as SalesReport, but with no company or branch filter
     ''' on either the invoices or the returns. Rows come back in no set order.
     ''' </summary>
-    Public Shared Function SalesManReport(ByVal FromDate As Object, ByVal Todate As Object, StarTime, EndTime) As DataTable
+    Public Shared Function SalesManReport(ByVal FromDate As Object, ByVal Todate As Object, StarTime As Object, EndTime As Object) As DataTable
         Dim MainConnection As New SqlClient.SqlConnection(ConStr)
         Dim SqlComm As New SqlClient.SqlCommand
         Dim SqlDa As New SqlClient.SqlDataAdapter

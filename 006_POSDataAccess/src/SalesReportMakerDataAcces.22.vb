@@ -5,6 +5,16 @@ Imports POSBuissnes.clsShared
 
 Partial Public Class SalesReportMakerDataAcces
     ''' <summary>
+    ''' The kinds of mix line that CheckMixPayment sums; the numbers follow the payment type numbers.
+    ''' </summary>
+    Public Enum enPaymentType
+        Cash = 1
+        Visa = 3
+        Network = 4
+        Mix_With_Returns_Master = 8
+        AmericanExpressReturn = 10
+    End Enum
+    ''' <summary>
     ''' Sums MixPayment.Payment_Value for returns whose referenced invoice has payment_type_No 8,
     ''' keeping only mix lines of the requested kind. Results are added to the ByRef totals rather
     ''' than assigned, so callers pass starting values; the callers below pass zero. WithTax and
@@ -42,19 +52,19 @@ WHERE
         ' At most one of these filters applies per call. A PaymentType outside these four adds no
         ' type filter, so every mix line of the invoice is summed. Mix_With_Returns_Master takes
         ' every type except 1 to 4.
-        If PaymentType = clsShared.enPaymentType.Visa Then
+        If PaymentType = enPaymentType.Visa Then
 
             Com.CommandText &= " AND Mix.Payment_Type  = 3 "
         End If
 
-        If PaymentType = clsShared.enPaymentType.Network Then
+        If PaymentType = enPaymentType.Network Then
             Com.CommandText &= " AND Mix.Payment_Type  = 4 "
         End If
 
-        If PaymentType = clsShared.enPaymentType.Cash Then
+        If PaymentType = enPaymentType.Cash Then
             Com.CommandText &= " AND Mix.Payment_Type IN (1,2) "
         End If
-        If PaymentType = clsShared.enPaymentType.Mix_With_Returns_Master Then
+        If PaymentType = enPaymentType.Mix_With_Returns_Master Then
             Com.CommandText &= " AND Mix.Payment_Type  not in (1,2,3,4)"
         End If
         Com.Parameters.AddWithValue("@BranchID", BranchID)
@@ -145,7 +155,7 @@ WHERE
 
         ' The mix totals start at zero, so they hold only this call's mix share. That share is
         ' added to the caller's totals after the query.
-        CheckMixPayment(clsShared.enPaymentType.Visa, TotalReturnsMixValue, TotalReturnsMixValueWithTax, StartDate, EndDate, StarTime, EndTime, CashierID, WithTax, SalePriceType, StoreNo, BranchID)
+        CheckMixPayment(enPaymentType.Visa, TotalReturnsMixValue, TotalReturnsMixValueWithTax, StartDate, EndDate, StarTime, EndTime, CashierID, WithTax, SalePriceType, StoreNo, BranchID)
         TotalReturnsMixValueWithTax = TotalReturnsMixValueWithTax
         TotalReturnsMixValue = TotalReturnsMixValue
 
@@ -252,7 +262,7 @@ WHERE
 
         Dim TotalReturnsMixValue As Decimal = 0
         Dim TotalReturnsMixValueWithTax As Decimal = 0
-        CheckMixPayment(clsShared.enPaymentType.Network, TotalReturnsMixValue, TotalReturnsMixValueWithTax, StartDate, EndDate, StarTime, EndTime, CashierID, WithTax, SalePriceType, StoreNo, BranchID)
+        CheckMixPayment(enPaymentType.Network, TotalReturnsMixValue, TotalReturnsMixValueWithTax, StartDate, EndDate, StarTime, EndTime, CashierID, WithTax, SalePriceType, StoreNo, BranchID)
         TotalReturnsMixValueWithTax = TotalReturnsMixValueWithTax
         TotalReturnsMixValue = TotalReturnsMixValue
 

@@ -211,7 +211,7 @@ Partial Public Class SalesReportMakerDataAcces
     ''' each method used. CasherID, Customers, PaymentType and Point_Number each apply a filter
     ''' unless they are -1.
     ''' </summary>
-    Public Shared Function Get_dtAllAnformationAboutMulti(ByVal StartDate As Object, ByVal EndDate As Object, ByVal CasherID As Object, ByVal Point_Number As Object, ByVal StartTime, ByVal EndTime, ByVal BranchNo, fINV, LINV, Customers, PaymentType) As DataTable
+    Public Shared Function Get_dtAllAnformationAboutMulti(ByVal StartDate As Object, ByVal EndDate As Object, ByVal CasherID As Object, ByVal Point_Number As Object, ByVal StartTime As Object, ByVal EndTime As Object, ByVal BranchNo As Object, fINV As Object, LINV As Object, Customers As Object, PaymentType As Object) As DataTable
 
 
         Dim MyCon As SqlConnection = New SqlConnection(SharedModule.ConStr)

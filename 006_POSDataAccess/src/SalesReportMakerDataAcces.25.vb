@@ -17,7 +17,7 @@ Partial Public Class SalesReportMakerDataAcces
         ' Runs before the query. Whatever it leaves in TotalReturnsProfit and TotalReturns2 is
         ' added to the ByRef totals at the end. Both start at 0, so if the call leaves them
         ' untouched, nothing is added.
-        Call CheckMixPayment(POSBuissnes.clsShared.enPaymentType.AmericanExpressReturn, TotalReturnsProfit, TotalReturns2, StartDate, EndDate, StarTime, EndTime, CashierID, WithTax, SalePriceType, StoreNo, BranchID)
+        Call CheckMixPayment(enPaymentType.AmericanExpressReturn, TotalReturnsProfit, TotalReturns2, StartDate, EndDate, StarTime, EndTime, CashierID, WithTax, SalePriceType, StoreNo, BranchID)
 
         Dim MyConnection As New SqlConnection(ConStr)
         Dim MyCommand As New SqlCommand()

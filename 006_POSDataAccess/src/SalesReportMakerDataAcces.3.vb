@@ -64,7 +64,7 @@ Partial Public Class SalesReportMakerDataAcces
             If Not payment_type_No = -1 AndAlso Not payment_type_No.Equals(DBNull.Value) Then
                 ' Tax-free invoices are picked by a stored tax-free card number, not by
                 ' payment_type_No.
-                If Not payment_type_No = PaymentsTypes.Tax_Free Then
+                If Not payment_type_No = SalesReportMaker_CustomerCarsDataAcces.PaymentsTypes.Tax_Free Then
                     Cmd.CommandText &= " And (MasterInvoice.payment_type_No = @payment_type_No) "
                     Cmd.Parameters.AddWithValue("@payment_type_No", payment_type_No)
                 Else

@@ -44,7 +44,7 @@ Partial Public Class SalesReportMakerDataAcces
         ' -1 or DBNull means every payment type.
         If payment_type_No <> -1 AndAlso (Not payment_type_No.Equals(DBNull.Value)) Then
             ' Tax-free sales are matched by a card number being present, not by payment_type_No.
-            If payment_type_No <> PaymentsTypes.Tax_Free Then
+            If payment_type_No <> SalesReportMaker_CustomerCarsDataAcces.PaymentsTypes.Tax_Free Then
                 Stmnt += " AND (INEER.payment_type_No = @payment_type_No) "
                 comm.Parameters.AddWithValue("@payment_type_No", payment_type_No)
             Else

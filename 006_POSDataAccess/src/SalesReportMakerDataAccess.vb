@@ -5,8 +5,8 @@ Imports System.Net.Http
 Partial Public Class SalesReportMakerDataAcces
 
 
-	Public Shared Function FillMasterInvoicesFullSearch(ByVal TopInvoice, ByVal StartDate, ByVal EndDate, ByVal StarTime, ByVal EndTime, ByVal Cashier_No, ByVal Customer_No,
-														 ByVal payment_type_No, ByVal Item_Barcode, ByVal Sub_Cat_ID, ByVal Tax_Per, ByVal StartDiscount_Per, ByVal EndDiscount_Per, ByVal Point_Number, ByVal Order_Type, ByVal SortType, ByVal ViewAllPoints, Optional ByVal NoinvoicePrinted As Object = "", Optional ByVal CompID As Object = 1, Optional ByVal BranchNo As Object = 1) As DataTable
+	Public Shared Function FillMasterInvoicesFullSearch(ByVal TopInvoice As Object, ByVal StartDate As Object, ByVal EndDate As Object, ByVal StarTime As Object, ByVal EndTime As Object, ByVal Cashier_No As Object, ByVal Customer_No As Object,
+														 ByVal payment_type_No As Object, ByVal Item_Barcode As Object, ByVal Sub_Cat_ID As Object, ByVal Tax_Per As Object, ByVal StartDiscount_Per As Object, ByVal EndDiscount_Per As Object, ByVal Point_Number As Object, ByVal Order_Type As Object, ByVal SortType As Object, ByVal ViewAllPoints As Object, Optional ByVal NoinvoicePrinted As Object = "", Optional ByVal CompID As Object = 1, Optional ByVal BranchNo As Object = 1) As DataTable
 		Dim Connection As New SqlConnection(ConStr(False))
 		Dim command As New SqlCommand
 		Dim adp As New SqlDataAdapter
@@ -52,7 +52,7 @@ Partial Public Class SalesReportMakerDataAcces
 		End If
 
 		If (payment_type_No <> -1) AndAlso Not (payment_type_No.Equals(DBNull.Value)) Then
-			If (payment_type_No) <> SalesReportMakerDataAcces.PaymentsTypes.Tax_Free Then
+			If (payment_type_No) <> SalesReportMaker_CustomerCarsDataAcces.PaymentsTypes.Tax_Free Then
 
 				QueryStr &= " AND (MasterInvoice.payment_type_No = @payment_type_No) "
 				command.Parameters.AddWithValue("@payment_type_No", payment_type_No)
@@ -118,12 +118,12 @@ Partial Public Class SalesReportMakerDataAcces
 		End Try
 	End Function
 
-	Public Shared Function FillMasterInvoicesFullSearchBlack(ByVal TopInvoice, ByVal StartDate, ByVal EndDate, ByVal StarTime, ByVal EndTime,
-																ByVal Cashier_No, ByVal Customer_No,
-																ByVal payment_type_No, ByVal Item_Barcode,
-																ByVal Sub_Cat_ID, ByVal Tax_Per, ByVal StartDiscount_Per,
-																ByVal EndDiscount_Per, ByVal Point_Number, ByVal Order_Type,
-																ByVal SortType, ByVal ViewAllPoints, ByVal BlackStart, ByVal BranchID, ByVal CompID, Optional ByVal NoinvoicePrinted As Object = "") As DataTable
+	Public Shared Function FillMasterInvoicesFullSearchBlack(ByVal TopInvoice As Object, ByVal StartDate As Object, ByVal EndDate As Object, ByVal StarTime As Object, ByVal EndTime As Object,
+																ByVal Cashier_No As Object, ByVal Customer_No As Object,
+																ByVal payment_type_No As Object, ByVal Item_Barcode As Object,
+																ByVal Sub_Cat_ID As Object, ByVal Tax_Per As Object, ByVal StartDiscount_Per As Object,
+																ByVal EndDiscount_Per As Object, ByVal Point_Number As Object, ByVal Order_Type As Object,
+																ByVal SortType As Object, ByVal ViewAllPoints As Object, ByVal BlackStart As Object, ByVal BranchID As Object, ByVal CompID As Object, Optional ByVal NoinvoicePrinted As Object = "") As DataTable
 		Dim Connection As New SqlConnection(ConStr(False))
 		Dim command As New SqlCommand
 		Dim adp As New SqlDataAdapter

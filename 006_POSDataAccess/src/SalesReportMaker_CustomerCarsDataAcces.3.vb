@@ -252,7 +252,7 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
     Public Shared Function SP_Select_InvoicesItems(ByVal SalePriceType As Object, ByVal CasherID As Object _
                                                   , ByVal PointNumber As Object, ByVal FromDate As Object _
                                                   , ByVal ToDate As Object, ByVal StarTime As Object, ByVal EndTime As Object _
-                                                  , ByVal CompanyIncludeTax) As DataTable
+                                                  , ByVal CompanyIncludeTax As Object) As DataTable
 
         ' Created outside the Try, but the function returns Nothing on any failure, not an empty
         ' table.

@@ -7,7 +7,7 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
     ''' every comparison and every calculation on them is late-bound.
     ''' </summary>
     Public Shared Function dtAllMasterWastedAndSample(ByVal StartDate, ByVal EndDate, ByVal StarTime, ByVal EndTime, ByVal Cashier_No, ByVal Item_Barcode, ByVal Sub_Cat_ID, ByVal Tax_Per, ByVal Point_Number, ByVal MasterWS_Type) As DataTable
-        Dim ConnectionString As String = Global.POSBuissnes.SharedModule.ConStr
+        Dim ConnectionString As String = SharedModule.ConStr
         Dim MainConnection As New SqlConnection(ConnectionString)
         Dim MainCommand As New SqlCommand
         Dim SqlString As String
@@ -105,7 +105,7 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
     ''' argument drops that filter, and both -1 returns every line.
     ''' </summary>
     Public Shared Function dtGetSlaveWastedAndSampleInformation(ByVal Master_No, ByVal MasterWS_Type) As DataTable
-        Dim ConnectionString As String = Global.POSBuissnes.SharedModule.ConStr
+        Dim ConnectionString As String = SharedModule.ConStr
         Dim MainConnection As New SqlConnection(ConnectionString)
         Dim MainCommand As New SqlCommand
         Dim SqlString As String
@@ -158,7 +158,7 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
     ''' repeated on each row. It uses the same filter rules as dtAllMasterWastedAndSample.
     ''' </summary>
     Public Shared Function dtAllMasterWastedAndSampleInformationForReport(ByVal StartDate, ByVal EndDate, ByVal StarTime, ByVal EndTime, ByVal Cashier_No, ByVal Item_Barcode, ByVal Sub_Cat_ID, ByVal Tax_Per, ByVal Point_Number, ByVal MasterWS_Type) As DataTable
-        Dim ConnectionString As String = Global.POSBuissnes.SharedModule.ConStr
+        Dim ConnectionString As String = SharedModule.ConStr
         Dim MainConnection As New SqlConnection(ConnectionString)
         Dim MainCommand As New SqlCommand
         Dim SqlString As String
@@ -250,7 +250,7 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
                                                     ByVal StartDiscount_Per, ByVal EndDiscount_Per,
                                                     ByVal Point_Number, ByVal Order_Type, ByVal SortType) As DataTable
 
-        Dim ConnectionString As String = Global.POSBuissnes.SharedModule.ConStr
+        Dim ConnectionString As String = SharedModule.ConStr
         Dim MainConnection As New SqlConnection(ConnectionString)
         Dim MainCommand As New SqlCommand
         Dim SqlString As String

@@ -30,7 +30,7 @@ Public Class frmMsg
         lblTimeShow.Text = Val(lblTimeShow.Text) - 1
         If Val(lblTimeShow.Text) = 1 Then
             Timer2.Enabled = False
-            If TestConniction() Then Me.Close() Else lblTimeShow.Text = 5 : Timer2.Enabled = True
+            If CheckConniction.TestConnection() Then Me.Close() Else lblTimeShow.Text = 5 : Timer2.Enabled = True
         End If
     End Sub
 End Class
