@@ -393,8 +393,8 @@ Public Class A_SharedClass
 
             End If
         ElseIf ModeRequest = enInvoiceTypeTransfer.InvoiceRetrunWithoutInvoiceReference Then
-            dtInvoiceMaster = Invoice.GetInvoiceMasterReturnInformationByInvNO(InvoiceNo)
-            dtInvoiceSlaveInfo = Invoice.GetInvoiceSlaveReturnInformationByInvNO(InvoiceNo)
+            dtInvoiceMaster = Invoice.GetInvoiceMasterReturnInformationByInvNO(InvoiceNo, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
+            dtInvoiceSlaveInfo = Invoice.GetInvoiceSlaveReturnInformationByInvNO(InvoiceNo, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
             TaxObject = CType(FillObjectTransferTaxForReturnInvoice(dtInvoiceMaster, dtInvoiceSlaveInfo), TransferInvoiceToTax)
             TaxObject.ReturnInvoiceWithoutReferenceInvoice = True
             ValidXml = TaxObject.PreparingElectronicInvoiceReturn()

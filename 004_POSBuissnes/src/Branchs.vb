@@ -71,8 +71,9 @@ Public Class Branchs
         Return BranchsData.DeleteBranchs(BranchNo, CompID)
     End Function
 
-    Public Shared Function GetAll_BranchsInformations(ByVal CompID As Integer) As DataTable
-        Return BranchsData.GetAll_BranchsInformations(CompID)
+    Public Shared Function GetAll_BranchsInformations(ByVal CompID As Integer, Optional ByVal BranchID As Integer = -1) As DataTable
+        ' No user is named (-1), so BranchID -1 gives every branch of the company.
+        Return BranchsData.GetAll_BranchsInformations(CompID, BranchID, -1)
     End Function
     Public Shared Function GetBranchsInformationsToTransferPoint(ByVal CompID As Integer) As DataTable
         Return BranchsData.GetBranchsInformationsToTransferPoint(CompID)

@@ -17,9 +17,9 @@ Public Class Flavors
     ''' <summary>
     ''' CompID and BranchID are sent on insert along with the flavor fields.
     ''' </summary>
-    Public Function Flavors_Insert(ByVal F_ID As Integer, ByVal P_ID As String, ByVal F_Layer As Integer, ByVal F_ADesc As String, ByVal F_EDesc As String, ByVal F_Cost As Double, ByVal F_IsActive As Boolean, ByVal F_IsVisible As Boolean, ByVal F_ImagePath As String, ByVal F_Min_Qnty As Integer, ByVal F_Max_Qnty As Integer, ByVal F_Current_Qnty As Integer, ByVal F_Points As Integer, ByVal F_Price As Double, ByVal F_AnotherItems As Boolean, ByVal F_Barcode As String, ByVal ShowInPurchases As Integer, ByVal CompID As Integer, ByVal BranchID As Integer, ByVal RequiredFlavor As Integer, ByVal MaximumFlavor As Integer)
+    Public Function Flavors_Insert(ByVal F_ID As Integer, ByVal P_ID As String, ByVal F_Layer As Integer, ByVal F_ADesc As String, ByVal F_EDesc As String, ByVal F_Cost As Double, ByVal F_IsActive As Boolean, ByVal F_IsVisible As Boolean, ByVal F_ImagePath As String, ByVal F_Min_Qnty As Integer, ByVal F_Max_Qnty As Integer, ByVal F_Current_Qnty As Integer, ByVal F_Points As Integer, ByVal F_Price As Double, ByVal F_AnotherItems As Boolean, ByVal F_Barcode As String, ByVal ShowInPurchases As Integer, ByVal CompID As Integer, ByVal BranchID As Integer, ByVal RequiredFlavor As Integer, ByVal MaximumFlavor As Integer, Optional ByVal ExtraLevel As String = "")
         'Insert new Flavors 
-        Return FlavorObj.Flavors_Insert(F_ID, P_ID, F_Layer, F_ADesc, F_EDesc, F_Cost, F_IsActive, F_IsVisible, F_ImagePath, F_Min_Qnty, F_Max_Qnty, F_Current_Qnty, F_Points, F_Price, F_AnotherItems, F_Barcode, ShowInPurchases, CompID, BranchID, RequiredFlavor, MaximumFlavor)
+        Return FlavorObj.Flavors_Insert(F_ID, P_ID, F_Layer, F_ADesc, F_EDesc, F_Cost, F_IsActive, F_IsVisible, F_ImagePath, F_Min_Qnty, F_Max_Qnty, F_Current_Qnty, F_Points, F_Price, F_AnotherItems, F_Barcode, ShowInPurchases, CompID, BranchID, RequiredFlavor, MaximumFlavor, ExtraLevel)
     End Function
     ''' <summary>
     ''' Unlike Flavors_Insert, no CompID or BranchID is passed.
@@ -50,8 +50,8 @@ Public Class Flavors
         'Selet FlavorSubCategories
         Return FlavorObj.Flavors_SelectSubCat(MyWhere, MyOrder)
     End Function
-    Public Function Flavors_SearchForTree(ByVal MyWhere As String, ByVal MyOrder As String, ByVal CompID As Integer, ByVal BranchID As Integer) As DataSet
-        Return FlavorObj.Flavors_SearchTree(MyWhere, MyOrder, CompID, BranchID)
+    Public Function Flavors_SearchForTree(ByVal MyWhere As String, ByVal MyOrder As String, ByVal CompID As Integer, ByVal BranchID As Integer, ByVal CatID As Integer) As DataSet
+        Return FlavorObj.Flavors_SearchTree(MyWhere, MyOrder, CompID, BranchID, CatID)
 
     End Function
 

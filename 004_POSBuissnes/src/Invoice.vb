@@ -487,11 +487,11 @@ Public Class Invoice
     Public Shared Function GetInformationInvoiceForLScreenFromSlaveInvoice(Inv_Id As Integer) As DataTable
         Return InvoiceDataAcces.GetInformationInvoiceForLScreenFromSlaveInvoice(Inv_Id)
     End Function
-    Public Shared Function GetInvoiceMasterInformationByInvNO(ByVal InvNo As Integer) As System.Data.DataTable
-        Return InvoiceDataAcces.GetInvoiceMasterInformationByInvNO(InvNo, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
+    Public Shared Function GetInvoiceMasterInformationByInvNO(ByVal InvNo As Integer, Optional ByVal CompID As Integer = -1, Optional ByVal BranchID As Integer = -1) As System.Data.DataTable
+        Return InvoiceDataAcces.GetInvoiceMasterInformationByInvNO(InvNo, If(CompID = -1, PrintCrystalReport.r_CompID, CompID), If(BranchID = -1, PrintCrystalReport.r_BranchID, BranchID))
     End Function
-    Public Shared Function GetInvoiceSlaveInformationByInvNO(ByVal InvNo As Integer) As DataTable
-        Return InvoiceDataAcces.GetInvoiceSlaveInformationByInvNO(InvNo, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
+    Public Shared Function GetInvoiceSlaveInformationByInvNO(ByVal InvNo As Integer, Optional ByVal CompID As Integer = -1, Optional ByVal BranchID As Integer = -1) As DataTable
+        Return InvoiceDataAcces.GetInvoiceSlaveInformationByInvNO(InvNo, If(CompID = -1, PrintCrystalReport.r_CompID, CompID), If(BranchID = -1, PrintCrystalReport.r_BranchID, BranchID))
     End Function
     Public Shared Function Update_QRAfterTransferInvoiceNewToTax(qrBytes, InvoiceNo) As Boolean
         Return InvoiceDataAcces.Update_QRAfterTransferInvoiceNewToTax(qrBytes, InvoiceNo)
@@ -1337,9 +1337,9 @@ Public Class Invoice
     Public Shared Function GetIpPing(ByVal IpAddress As String) As Boolean
 
     End Function
-    Public Function AddNew_SlaveWTableMasterBlack(ByRef dtInformation As DataTable, ByVal CustomerName As String, ByVal WithService As Boolean, ByVal WaterID As Integer, ByVal TabelSetNo As Integer, ByVal Mt As Integer, ByVal Cust_CarNumber As String, ByVal OldCarOdometer As Double, ByVal CurrentCarOdometer As Double, ByVal CustomerID As Integer, ByVal WaiterIdBeforeSpliit As Integer, ByVal CashierNo As Integer, ByVal PointNo As Integer, ByVal CompID As Integer, ByVal BranchID As Integer, ByVal BlackStart As Integer, ByVal Store_No As Integer, ByVal GiftValue As String, ByVal CardType As String, ByVal CustomerCardNo As String, ByVal CustomerPointCount As String, ByVal CustomerPointPayed As String, ByVal PointValue As String, ByVal CarOdometer As Double, ByVal GiftId As String, ByVal TotalOfPointWithoutTax As String, ByVal ActiveCustPoint As Boolean)
+    Public Function AddNew_SlaveWTableMasterBlack(ByRef dtInformation As DataTable, ByVal CustomerName As String, ByVal WithService As Boolean, ByVal WaterID As Integer, ByVal TabelSetNo As Integer, ByVal Mt As Integer, ByVal Cust_CarNumber As String, ByVal OldCarOdometer As Double, ByVal CurrentCarOdometer As Double, ByVal CustomerID As Integer, ByVal WaiterIdBeforeSpliit As Integer, ByVal CashierNo As Integer, ByVal PointNo As Integer, ByVal CompID As Integer, ByVal BranchID As Integer, ByVal BlackStart As Integer, ByVal Store_No As Integer, ByVal GiftValue As String, ByVal CardType As String, ByVal CustomerCardNo As String, ByVal CustomerPointCount As String, ByVal CustomerPointPayed As String, ByVal PointValue As String, ByVal CarOdometer As Double, ByVal GiftId As String, ByVal TotalOfPointWithoutTax As String, ByVal ActiveCustPoint As Boolean, Optional ByRef TableSavedNo As Integer = 0)
         Dim oInvoice As New InvoiceDataAcces
-        Return oInvoice.AddNew_SlaveWTableMasterBlack(dtInformation, CustomerName, WithService, WaterID, TabelSetNo, Mt, Cust_CarNumber, OldCarOdometer, CurrentCarOdometer, CustomerID, WaiterIdBeforeSpliit, CashierNo, PointNo, CompID, BranchID, BlackStart, Store_No, GiftValue, CardType, CustomerCardNo, CustomerPointCount, CustomerPointPayed, PointValue, CarOdometer, GiftId, TotalOfPointWithoutTax, ActiveCustPoint)
+        Return oInvoice.AddNew_SlaveWTableMasterBlack(dtInformation, CustomerName, WithService, WaterID, TabelSetNo, Mt, Cust_CarNumber, OldCarOdometer, CurrentCarOdometer, CustomerID, WaiterIdBeforeSpliit, CashierNo, PointNo, CompID, BranchID, BlackStart, Store_No, GiftValue, CardType, CustomerCardNo, CustomerPointCount, CustomerPointPayed, PointValue, CarOdometer, GiftId, TotalOfPointWithoutTax, ActiveCustPoint, TableSavedNo)
     End Function
 
     ''' <summary>
@@ -1348,15 +1348,18 @@ Public Class Invoice
     ''' <param name="invoiceNo">invoice no</param>
     ''' <returns>Max number for Invoice Return</returns>
     Public Shared Function Get_ReturnIncoiceNo(invoiceNo As Integer) As Integer
-        Return InvoiceDataAcces.Get_ReturnIncoiceNo(invoiceNo)
+        Return InvoiceDataAcces.Get_ReturnInvcoiceNo(invoiceNo, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
+    End Function
+    Public Shared Function Get_ReturnInvcoiceNo(invoiceNo As Integer, CompID As Integer, BranchID As Integer) As Integer
+        Return InvoiceDataAcces.Get_ReturnInvcoiceNo(invoiceNo, CompID, BranchID)
     End Function
 
-    Friend Shared Function GetInvoiceMasterReturnInformationByInvNO(invoiceNo As Integer) As DataTable
-        Return InvoiceDataAcces.GetInvoiceMasterReturnInformationByInvNO(invoiceNo, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
+    Friend Shared Function GetInvoiceMasterReturnInformationByInvNO(invoiceNo As Integer, CompID As Integer, BranchID As Integer) As DataTable
+        Return InvoiceDataAcces.GetInvoiceMasterReturnInformationByInvNO(invoiceNo, CompID, BranchID)
     End Function
 
-    Friend Shared Function GetInvoiceSlaveReturnInformationByInvNO(invoiceNo As Integer) As DataTable
-        Return InvoiceDataAcces.GetInvoiceSlaveReturnInformationByInvNO(invoiceNo, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
+    Friend Shared Function GetInvoiceSlaveReturnInformationByInvNO(invoiceNo As Integer, CompID As Integer, BranchID As Integer) As DataTable
+        Return InvoiceDataAcces.GetInvoiceSlaveReturnInformationByInvNO(invoiceNo, CompID, BranchID)
     End Function
 
 End Class

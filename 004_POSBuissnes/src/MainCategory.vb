@@ -43,7 +43,7 @@ Public Class MainCategory
     End Sub
 
     Public Shared Function Check_MainCategoryOrdeByID(CompId As Integer, MainID As Integer) As DataTable
-        Return MainCategoryData.Check_MainCategoryOrdeByID(CompId, MainID)
+        Return MainCategoryData.Check_MainCategoryOrdeByID(CompId, PrintCrystalReport.r_BranchID, MainID)
     End Function
 
     Public Function SaveMainCategory() As Integer
@@ -54,7 +54,7 @@ Public Class MainCategory
     ''' Only the id and the two descriptions are sent. Company and branch are not part of an update.
     ''' </summary>
     Public Shared Function ModifyMainCategory(catID As Integer, catADesc As String, catEDesc As String) As Object
-        ModifyMainCategory = UpdateMainCategory(catID, catADesc, catEDesc)
+        ModifyMainCategory = UpdateMainCategory(catID, PrintCrystalReport.r_BranchID, catADesc, catEDesc)
     End Function
 
     ''' <summary>

@@ -19,10 +19,10 @@ Partial Public Class PrintCrystalReport
       ' An empty SellTimeAndDate means a sale happening now, so the order number comes from the
       ' current StartTime. Otherwise it is looked up for the given date.
       If SellTimeAndDate = "" Then
-        OrderNumber = Get_CurrentOrderNumber(StartTime)
+        OrderNumber = PrintCrystalReportDataAcces.Get_CurrentOrderNumber(StartTime, CompID, BranchID)
         Debug.Print(OrderNumber.ToString)
       Else
-        OrderNumber = Get_OrderNumberOnAspecificDate(SellTimeAndDate)
+        OrderNumber = PrintCrystalReportDataAcces.Get_OrderNumberOnAspecificDate(SellTimeAndDate, CompID, BranchID)
       End If
 
       Dim arrInfo() As String = programsettings.GetAllSettings(PointNumber, r_CompID, r_BranchID)

@@ -73,7 +73,7 @@ Partial Public Class PrintCrystalReport
                                     nnOrderNum = nTableNumber
                                 Else
                                     nnOrderNum = Get_CurrentOrderNumber(StartTime, r_CompID, r_BranchID)
-                                    Dim outSetting() As String = GetAllSettings(PointNumber, r_CompID, r_BranchID)
+                                    Dim outSetting() As String = programsettings.GetAllSettings(PointNumber, r_CompID, r_BranchID)
                                     ' The local counter replaces the order number only when a
                                     ' nonzero limit is set in setting 199 and the current number
                                     ' is above it. A limit of 0 turns the counter off, and numbers
@@ -262,7 +262,7 @@ Partial Public Class PrintCrystalReport
 
 
                                 ' Settings are read again for the copy count.
-                                Dim outSettingss() As String = GetAllSettings(PointNumber, r_CompID, r_BranchID)
+                                Dim outSettingss() As String = programsettings.GetAllSettings(PointNumber, r_CompID, r_BranchID)
 
                                 If tblInoice.Rows(0).Item("Order_Type_No") = OrderType.Delivery Then
                                     ' PrintToPrinter prints only pages 1 to 5, so a longer ticket
@@ -334,7 +334,7 @@ Partial Public Class PrintCrystalReport
                                         ' first ticket wrote, or the current order number when the
                                         ' limit is not exceeded.
                                         nnOrderNum = Get_CurrentOrderNumber(StartTime, r_CompID, r_BranchID)
-                                        Dim outSetting() As String = GetAllSettings(PointNumber, r_CompID, r_BranchID)
+                                        Dim outSetting() As String = programsettings.GetAllSettings(PointNumber, r_CompID, r_BranchID)
                                         If nnOrderNum > CInt(outSetting(199)) And Not CInt(outSetting(199)) = 0 Then
 
                                             Dim filer As String
@@ -476,7 +476,7 @@ Partial Public Class PrintCrystalReport
                                         nnOrderNum = nTableNumber
                                     Else
                                         nnOrderNum = Get_CurrentOrderNumber(StartTime, r_CompID, r_BranchID)
-                                        Dim outSetting() As String = GetAllSettings(PointNumber, r_CompID, r_BranchID)
+                                        Dim outSetting() As String = programsettings.GetAllSettings(PointNumber, r_CompID, r_BranchID)
                                         If nnOrderNum > CInt(outSetting(199)) And Not CInt(outSetting(199)) = 0 Then
 
                                             Dim filer As String
@@ -653,7 +653,7 @@ Partial Public Class PrintCrystalReport
                                             nnOrderNum = nTableNumber
                                         Else
                                             nnOrderNum = Get_CurrentOrderNumber(StartTime, r_CompID, r_BranchID)
-                                            Dim outSetting() As String = GetAllSettings(PointNumber, r_CompID, r_BranchID)
+                                            Dim outSetting() As String = programsettings.GetAllSettings(PointNumber, r_CompID, r_BranchID)
                                             If nnOrderNum > CInt(outSetting(199)) And Not CInt(outSetting(199)) = 0 Then
 
                                                 Dim filer As String
@@ -824,7 +824,7 @@ Partial Public Class PrintCrystalReport
 
                 End If
 
-                Dim outSetting() As String = GetAllSettings(PointNumber, r_CompID, r_BranchID)
+                Dim outSetting() As String = programsettings.GetAllSettings(PointNumber, r_CompID, r_BranchID)
                 ' Unlike the split paths, the limit check runs after the table-number choice. A
                 ' table number above the limit is therefore replaced by the counter as well.
                 If nnOrderNum > CInt(outSetting(199)) And Not CInt(outSetting(199)) = 0 Then

@@ -68,7 +68,7 @@ Partial Public Class PrintCrystalReport
     ''' </summary>
     Public Shared Function PrintCreditReport1111(ByVal UserNames As Integer, ByVal StartDat As Date, ByVal EndDat As Date)
         Dim dtsAllTable As New DataTable
-        dtsAllTable = ReturnCreditInformationprint(UserNames, StartDat, EndDat)
+        dtsAllTable = ReceiptVoucherData.ReturnCreditInformationprint(UserNames, StartDat, EndDat, r_CompID, r_BranchID)
         Dim objReportDocument As New ReportDocument
         If SharedModule.LanguageOfReportInSalesReportPage = 1 Then
             objReportDocument.Load("Rpt\TotalCreditReprtEn.rpt")
@@ -121,7 +121,7 @@ Partial Public Class PrintCrystalReport
     ''' </summary>
     Public Shared Function PrintCustomerReport1111(ByVal UserNames As Integer, ByVal StartDat As Date, ByVal EndDat As Date)
         Dim dtsAllTable As New DataTable
-        dtsAllTable = ReturnCustomerCreditInformationprint(UserNames, StartDat, EndDat)
+        dtsAllTable = ReceiptVoucherData.ReturnCustomerCreditInformationprint(UserNames, StartDat, EndDat, r_CompID, r_BranchID)
         Dim objReportDocument As New ReportDocument
         If SharedModule.LanguageOfReportInSalesReportPage = 1 Then
             objReportDocument.Load("Rpt\CustomerCreditReprtEn.rpt")
@@ -158,7 +158,7 @@ Partial Public Class PrintCrystalReport
     ''' </summary>
     Public Shared Function PrintDepositeReport1111(ByVal UserNames As Integer, ByVal StartDat As Date, ByVal EndDat As Date, ByVal TotalDeposite As Double)
         Dim dtsAllTable As New DataTable
-        dtsAllTable = ReturnReceiptInformationByDate(UserNames, StartDat, EndDat)
+        dtsAllTable = ReceiptVoucherData.ReturnReceiptInformationByDate(UserNames, StartDat, EndDat)
         Dim objReportDocument As New ReportDocument
         If SharedModule.LanguageOfReportInSalesReportPage = 1 Then
             objReportDocument.Load("Rpt\CRCredit.rpt")
@@ -382,7 +382,7 @@ Partial Public Class PrintCrystalReport
     ''' </summary>
     Public Shared Function PrintReceiptVoucherByID1111(ByVal ReceiptVoucherByID, ByVal ReceiptVouchValStmt, ByVal BankName, ByVal CustName, ByVal ShowSheck)
         Dim dtsAllTable As New DataTable
-        dtsAllTable = ReturnReceiptVoucherByID(ReceiptVoucherByID)
+        dtsAllTable = ReceiptVoucherData.ReturnReceiptVoucherByID(ReceiptVoucherByID)
         Dim objReportDocument As New ReportDocument
         If SharedModule.LanguageOfReportInSalesReportPage = 1 Then
             objReportDocument.Load("Rpt\ReceiptVoucherEn.rpt")

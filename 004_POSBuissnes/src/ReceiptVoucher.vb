@@ -90,7 +90,7 @@ Public Class ReceiptVoucher
                                ByVal BankBrchNo As Integer, ByVal CheckNo As String, ByVal CheckDate As Date, ByVal Deposite As Boolean, _
                                ByVal FirstUser As Boolean, ByRef visibility As Boolean, ByVal ToPoint As Boolean, ByVal PosNo As String,
                                ByVal UserNo As String, ByVal IsPremiums As Boolean)
-        Return ReceiptVoucherData.AddReceiptVoucher(RecVouchID, RecVouchDate, ReceiptFrom, RecVouchVal, Statment, RecVouchType, BankNo, BankBrchNo, CheckNo, CheckDate, Deposite, FirstUser, visibility, ToPoint, PosNo, UserNo, IsPremiums)
+        Return ReceiptVoucherData.AddReceiptVoucher(RecVouchID, RecVouchDate, ReceiptFrom, RecVouchVal, Statment, RecVouchType, BankNo, BankBrchNo, CheckNo, CheckDate, Deposite, FirstUser, visibility, ToPoint, PosNo, UserNo, IsPremiums, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     ''' <summary>
     ''' RecVouchID selects the row to change and sits after visibility, unlike AddReceiptVoucher.

@@ -198,10 +198,10 @@ Public Class SalesReportMaker
     Public Shared Function dtGetSlaveInvInformation(Invoice_No As Object, point_No As Object, Optional sConditionTax As Object = "Select All", Optional sConditionItemBarcode As Object = "-1", Optional cbxAllInvoiceStatus As Object = False, Optional Sub_Cat_ID As Object = -1) As DataTable
         ' point_No moves after cbxAllInvoiceStatus in the data-layer call. Sub_Cat_ID is passed by
         ' name, so renaming that data-layer parameter breaks this call.
-        Return SalesReportMakerDataAcces.dtGetSlaveInvInformation(Invoice_No, sConditionTax, sConditionItemBarcode, cbxAllInvoiceStatus, point_No, Sub_Cat_ID:=Sub_Cat_ID)
+        Return SalesReportMakerDataAcces.dtGetSlaveInvInformation(Invoice_No, sConditionTax, sConditionItemBarcode, cbxAllInvoiceStatus, point_No, PrinterName:="", ScreenNo:="", Sub_Cat_ID:=Sub_Cat_ID, CompID:=PrintCrystalReport.r_CompID, BranchID:=PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function dtGetSlaveInvInformation2(Invoice_No As Object, point_No As Object, Optional sConditionTax As Object = "Select All", Optional sConditionItemBarcode As Object = "-1", Optional cbxAllInvoiceStatus As Object = False, Optional Sub_Cat_ID As Object = -1) As DataTable
-        Return SalesReportMakerDataAcces.dtGetSlaveInvInformation2(Invoice_No, sConditionTax, sConditionItemBarcode, cbxAllInvoiceStatus, point_No, Sub_Cat_ID:=Sub_Cat_ID)
+        Return SalesReportMakerDataAcces.dtGetSlaveInvInformation2(Invoice_No, sConditionTax, sConditionItemBarcode, cbxAllInvoiceStatus, point_No, PrinterName:="", ScreenNo:="", Sub_Cat_ID:=Sub_Cat_ID)
     End Function
     ''' <summary>
     ''' The data-layer order differs from this signature: WithTax, Salepricetype and point_No follow
@@ -235,7 +235,7 @@ Public Class SalesReportMaker
     ''' rather than -1.
     ''' </summary>
     Public Shared Function GetAllInformationAboutTax(CompanyIncludeTax As Boolean, Optional ByVal InvoiceID As String = "-1", Optional ByVal StartDate As String = "-1", Optional ByVal EndDate As String = "-1", Optional ByVal StarTime As String = ":", Optional ByVal EndTime As String = ":", Optional ByVal point_No As Integer = 0) As DataTable
-        Return SalesReportMakerDataAcces.GetAllInformationAboutTax(InvoiceID, StartDate, EndDate, StarTime, EndTime, point_No, CompanyIncludeTax)
+        Return SalesReportMakerDataAcces.GetAllInformationAboutTax(PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID, InvoiceID, StartDate, EndDate, StarTime, EndTime, point_No, CompanyIncludeTax)
     End Function
     Public Shared Function GetAllInformationAboutMulti(InvoiceID As Integer) As DataTable
         Return SalesReportMakerDataAcces.GetAllInformationAboutMulti(InvoiceID)
@@ -293,7 +293,7 @@ Public Class SalesReportMaker
     Public Shared Function dtAllCostAndTotalValueOfReturnProductFoCustomersFromProducts(CustNo As Object) As Double
         Return SalesReportMakerDataAcces.dtAllCostAndTotalValueOfReturnProductFoCustomersFromProducts(CustNo, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
-    Public Shared Function dtAllCostAndTotalValueOfReturnProductFoCustomersByDatetime(CustNo As Object, StartDate, EndDate, StarTime, EndTime) As Double
+    Public Shared Function dtAllCostAndTotalValueOfReturnProductFoCustomersByDatetime(CustNo As Object, StartDate As Object, EndDate As Object, StarTime As Object, EndTime As Object) As Double
         Return SalesReportMakerDataAcces.dtAllCostAndTotalValueOfReturnProductFoCustomersByDatetime(CustNo, StartDate, EndDate, StarTime, EndTime)
     End Function
     Public Shared Function dtAllMasterStaffMeals(StartDate As Object, EndDate As Object, Point_ID As Object, UserID As Object) As DataTable
@@ -408,8 +408,8 @@ Public Class SalesReportMaker
     Public Shared Function dtGroupsInformation() As DataTable
         Return SalesReportMakerDataAcces.dtGroupsInformation(PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
-    Public Shared Function dtProducts() As DataTable
-        Return SalesReportMakerDataAcces.dtProducts()
+    Public Shared Function dtProducts(Barcode As Object) As DataTable
+        Return SalesReportMakerDataAcces.dtProducts(Barcode, PrintCrystalReport.r_BranchID, PrintCrystalReport.r_CompID)
     End Function
     Public Shared Function dtSubQty(SubC) As DataSet
         Return SalesReportMakerDataAcces.dtSubQty(SubC)
@@ -500,13 +500,13 @@ Public Class SalesReportMaker
     ''' Get_CashMulti, Get_MixPayment and Get_SumCashMixPayment take the same filter list in the
     ''' same order. InvNo defaults to 0 here, not -1 like most other filters.
     ''' </summary>
-    Public Shared Function Get_CashMulti(StartDate, EndDate, CasherID, Point_Number, StartTime, EndTime, BranchNo, CustomerNo, TaxPer, PaymentType, Optional InvNo As Object = 0) As DataTable
+    Public Shared Function Get_CashMulti(StartDate As Object, EndDate As Object, CasherID As Object, Point_Number As Object, StartTime As Object, EndTime As Object, BranchNo As Object, CustomerNo As Object, TaxPer As Object, PaymentType As Object, Optional InvNo As Object = 0) As DataTable
         Return SalesReportMakerDataAcces.Get_CashMulti(StartDate, EndDate, CasherID, Point_Number, StartTime, EndTime, BranchNo, CustomerNo, TaxPer, PaymentType, InvNo)
     End Function
-    Public Shared Function Get_MixPayment(StartDate, EndDate, CasherID, Point_Number, StartTime, EndTime, BranchNo, CustomerNo, TaxPer, PaymentType, Optional InvNo As Object = 0) As Double
+    Public Shared Function Get_MixPayment(StartDate As Object, EndDate As Object, CasherID As Object, Point_Number As Object, StartTime As Object, EndTime As Object, BranchNo As Object, CustomerNo As Object, TaxPer As Object, PaymentType As Object, Optional InvNo As Object = 0) As Double
         Return SalesReportMakerDataAcces.Get_MixPayment(StartDate, EndDate, CasherID, Point_Number, StartTime, EndTime, BranchNo, CustomerNo, TaxPer, PaymentType, InvNo)
     End Function
-    Public Shared Function Get_SumCashMixPayment(StartDate, EndDate, CasherID, Point_Number, StartTime, EndTime, BranchNo, CustomerNo, TaxPer, PaymentType, Optional InvNo As Object = 0) As Double
+    Public Shared Function Get_SumCashMixPayment(StartDate As Object, EndDate As Object, CasherID As Object, Point_Number As Object, StartTime As Object, EndTime As Object, BranchNo As Object, CustomerNo As Object, TaxPer As Object, PaymentType As Object, Optional InvNo As Object = 0) As Double
         Return SalesReportMakerDataAcces.Get_SumCashMixPayment(StartDate, EndDate, CasherID, Point_Number, StartTime, EndTime, BranchNo, CustomerNo, TaxPer, PaymentType, InvNo)
     End Function
 
@@ -631,7 +631,7 @@ Public Class SalesReportMaker
     Public Shared Function GetAllMonthYearSales_Predected(_conStrServer As String) As DataTable
         Return SalesReportMakerDataAcces.GetAllMonthYearSales_Predected(_conStrServer)
     End Function
-    Public Shared Function Get_ReturnIntegration(StartDate, EndDate, CasherID, Point_Number, StartTime, EndTime, BranchNo, Optional Multi As Object = False, Optional DriverID As Object = -1) As DataTable
+    Public Shared Function Get_ReturnIntegration(StartDate As Object, EndDate As Object, CasherID As Object, Point_Number As Object, StartTime As Object, EndTime As Object, BranchNo As Object, Optional Multi As Object = False, Optional DriverID As Object = -1) As DataTable
         Get_ReturnIntegration = SalesReportMakerDataAcces.Get_ReturnIntegration(StartDate, EndDate, CasherID, Point_Number, StartTime, EndTime, BranchNo, Multi, DriverID)
     End Function
     ''' <summary>

@@ -139,7 +139,7 @@ Public Class Store
     End Function
 
     Public Shared Function GetAll_StoreInformations(CompID As Integer, BranchID As Integer) As DataSet
-        Return StoreData.GetAll_StoreInformations(CompID, BranchID)
+        Return StoreData.GetAll_StoreInformations(CompID, BranchID, -1)
     End Function
 
     ''' <summary>
@@ -198,7 +198,7 @@ Public Class Store
         Return StoreData.SelectAllStoreWithOutSelected(StoreID)
     End Function
     Public Shared Function SelectAllStoreFromBranch(StoreID As Integer, BranchNo As Integer) As DataTable
-        Return StoreData.SelectAllStoreFromBranch(StoreID, BranchNo)
+        Return StoreData.SelectAllStoreFromBranch(StoreID, BranchNo, PrintCrystalReport.r_BranchID)
     End Function
 
     Public Shared Function SelectStorePur() As DataSet

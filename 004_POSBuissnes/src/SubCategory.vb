@@ -117,11 +117,11 @@ Public Class SubCategory
     ''' Sends the instance's own ID, company and branch. No ID is generated here.
     ''' </summary>
     Public Function SaveSubCategory()
-        Return SubCategoryData.AddSubCategory(_SubCatID, _SubCatAName, _SubCatEName, _CatNo, _SubCatImage, _SubCatPrinter, _SecondaryPrinter, _IsCombo, _MainCategory_ID, _IsVisible, _IsVisibleInPurchases, _CompID, _BranchID)
+        Return SubCategoryData.AddSubCategory(_SubCatID, _SubCatAName, _SubCatEName, _CatNo, _SubCatImage, _SubCatPrinter, _SecondaryPrinter, _IsCombo, _MainCategory_ID, _IsVisible, _IsVisibleInPurchases, _CompID, _BranchID, Date.Today, Date.Today.AddDays(1).AddSeconds(-1))
     End Function
 
     Public Shared Function ModifySubCategory(ByVal subCatID As Integer, ByVal subCatAName As String, ByVal subCatEName As String, ByVal catNo As Integer, ByVal SubCatImage As String, ByVal SubCatPrinter As String, ByVal SecondaryPrinter As String, ByVal IsCombo As Boolean, ByVal MainCategory_ID As Integer, ByVal IsVisible As Boolean, ByVal IsVisibleInPurchases As Boolean, ByVal CompId As Integer, ByVal BranchId As Integer)
-        Return SubCategoryData.UpdateSubCategory(subCatID, subCatAName, subCatEName, catNo, SubCatImage, SubCatPrinter, SecondaryPrinter, IsCombo, MainCategory_ID, IsVisible, IsVisibleInPurchases, CompId, BranchId)
+        Return SubCategoryData.UpdateSubCategory(subCatID, subCatAName, subCatEName, catNo, SubCatImage, SubCatPrinter, SecondaryPrinter, IsCombo, MainCategory_ID, IsVisible, IsVisibleInPurchases, CompId, BranchId, Date.Today, Date.Today.AddDays(1).AddSeconds(-1))
     End Function
 
     ''' <summary>

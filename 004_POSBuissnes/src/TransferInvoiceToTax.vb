@@ -1616,7 +1616,7 @@ Public Class TransferInvoiceToTax
         }
 
             ' Serialize the dictionary to a JSON string
-            Dim jsonString As String = JsonConvert.SerializeObject(data, Formatting.Indented)
+            Dim jsonString As String = JsonConvert.SerializeObject(data, Newtonsoft.Json.Formatting.Indented)
 
             ' Save the JSON string to a file
             Dim strFilePath As String = Directory.GetCurrentDirectory() & "\TaxFilesFolder\output.json"

@@ -590,8 +590,8 @@ Public Class clsShared
         Dim d As String
         Dim EncodedBytes As Byte()
         Dim utf8 As New System.Text.UTF8Encoding()
-        Dim tdes As New Security.Cryptography.TripleDESCryptoServiceProvider()
-        Dim md5 As New Security.Cryptography.MD5CryptoServiceProvider()
+        Dim tdes As New System.Security.Cryptography.TripleDESCryptoServiceProvider()
+        Dim md5 As New System.Security.Cryptography.MD5CryptoServiceProvider()
         Dim DesIV As Byte() = {&H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0}
         Dim myKey As String = "<DECRYPTION_KEY>"
         Try
