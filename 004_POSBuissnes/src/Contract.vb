@@ -202,7 +202,8 @@ Public Class Contract
     ''' when adding columns. The returned Integer is passed through unchanged.
     ''' </summary>
     Public Function SaveCustomer() As Integer
-        Return ContactData.AddCustomer(Me._CustID, Me._CustGrpNo, Me._CustSSN, Me._CustName, Me._CustPhone, Me._CustFax, Me._CustAddress, Me._CustEMail, Me._Notes, Me._ContactPerson, Me._ContactSSN, Me._ContactMobile, Me._ContactEmail, Me._CustMax, Me._CustStatusNo, Me._Discount, Me._CustPayType, Me._NeedStamp, Me._TaxType, Me._PriceType, Me._ClientID, Me._RegisterDate, Me._PointsCard, Me._StartDate, Me._EndDate)
+        Return CustomerData.AddCustomer(Me._CustID, Me._CustGrpNo, Me._CustSSN, Me._CustName, Me._CustPhone, Me._CustFax, Me._CustAddress, Me._CustEMail, Me._Notes, Me._ContactPerson, Me._ContactSSN, Me._ContactMobile, Me._ContactEmail, Me._CustMax, Me._CustStatusNo, Me._Discount, Me._CustPayType, Me._NeedStamp, Me._TaxType, Me._PriceType, Me._ClientID, Me._RegisterDate, Me._PointsCard, Me._StartDate, Me._EndDate,
+                                        "", 0, 0, PrintCrystalReport.r_BranchID, "", "", 0, 0, 0, 0, PrintCrystalReport.r_CompID, "")
     End Function
 
     ''' <summary>
@@ -235,7 +236,8 @@ Public Class Contract
                                           ByVal StartDate As DateTime,
                                           ByVal EndDate As DateTime)
 
-        Return ContactData.UpdateCustomer(custID, custGrpNo, custSSN, custName, custPhone, custFax, custAddress, custEMail, notes, contactPerson, contactSSN, contactMob, contactEmail, custMax, custStatusNo, discount, custPayNo, needStamp, taxType, Pricetype, ClientID, RegisterDate, PointsCard, StartDate, EndDate)
+        Return CustomerData.UpdateCustomer(custID, custGrpNo, custSSN, custName, custPhone, custFax, custAddress, custEMail, notes, contactPerson, contactSSN, contactMob, contactEmail, custMax, custStatusNo, discount, custPayNo, needStamp, taxType, Pricetype, ClientID, RegisterDate, PointsCard, StartDate, EndDate,
+                                           "", 0, 0, PrintCrystalReport.r_BranchID, "", "", 0, 0, 0, PrintCrystalReport.r_CompID)
 
     End Function
 
@@ -245,16 +247,16 @@ Public Class Contract
     ''' </summary>
     Public Shared Function ModifyCustomerD(ByVal custID As Integer, ByVal custAddress As String, ByVal notes As String)
 
-        Return ContactData.UpdateCustomerD(custID, custAddress, notes)
+        Return CustomerData.UpdateCustomerD(custID, custAddress, notes, 0, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
 
     End Function
 
     Public Shared Function RemoveCustomer(ByVal custID As Integer)
-        Return ContactData.DeleteCustomer(custID)
+        Return CustomerData.DeleteCustomer(custID, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     Public Shared Function RemoveCustomerPayment(ByVal No As Integer)
-        Return ContactData.DeleteCustomerPayment(No)
+        Return CustomerData.DeleteCustomerPayment(No, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     ''' <summary>
@@ -263,7 +265,7 @@ Public Class Contract
     ''' </summary>
     Public Shared Function InsertCustomerPayment(ByVal ID As Integer, ByVal No As Integer, ByVal P_value As Double, ByVal P_Date As Date, ByVal P_Total As Double, ByVal P_tyep As Integer)
 
-        Return ContactData.InsertCustomerPayment(ID, No, P_value, P_Date, P_Total, P_tyep)
+        Return CustomerData.InsertCustomerPayment(ID, No, P_value, P_Date, P_Total, P_tyep)
 
     End Function
     ''' <summary>
@@ -272,47 +274,47 @@ Public Class Contract
     ''' </summary>
     Public Shared Function UpdateCustomerPayment(ByVal ID As Integer, ByVal P_value As Integer, ByVal No As Integer, ByVal P_Date As Date, ByVal P_statuse As Integer)
 
-        Return ContactData.UpdateCustomerPayment(ID, P_value, No, P_Date, P_statuse)
+        Return CustomerData.UpdateCustomerPayment(ID, P_value, No, P_Date, P_statuse, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
 
     End Function
 
     Public Shared Function SelectAll_RentCustomerPayment(ByVal No As Integer) As System.Data.DataSet
-        Return ContactData.SelectAll_RentCustomerPayment(No)
+        Return CustomerData.SelectAll_RentCustomerPayment(No, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     Public Shared Function GetAll_RentCustomerInformations() As System.Data.DataSet
-        Return ContactData.SelectAll_RentCustomerInformations()
+        Return CustomerData.SelectAll_RentCustomerInformations()
     End Function
 
     Public Shared Function GetAll_CustomerInformations() As System.Data.DataSet
-        Return ContactData.SelectAll_CustomerInformations()
+        Return CustomerData.SelectAll_CustomerInformations()
     End Function
 
     Public Shared Function SelectAll_CustomerInformations_ByPhone(ByVal Phone As String) As System.Data.DataSet
-        Return ContactData.SelectAll_CustomerInformations_ByPhone(Phone)
+        Return CustomerData.SelectAll_CustomerInformations_ByPhone(Phone, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     Public Shared Function GetCustomerInformations_ByID(ByVal custID As Integer) As System.Data.DataSet
-        Return ContactData.SelectCustomerInformations_ByID(custID)
+        Return CustomerData.SelectCustomerInformations_ByID(custID, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     Public Shared Function GetCustomerGift_ByID(ByVal custID As Integer) As System.Data.DataSet
-        Return ContactData.GetCustomerGift_ByID(custID)
+        Return CustomerData.GetCustomerGift_ByID(custID, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function CustomerGiftTabel_ByID(ByVal custID As Integer) As System.Data.DataSet
-        Return ContactData.CustomerGiftTabel_ByID(custID)
+        Return CustomerData.CustomerGiftTabel_ByID(custID, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function GetCustomerTreeInformations_ByName(ByVal Name As String) As System.Data.DataSet
-        Return ContactData.GetCustomerTreeInformations_ByName(Name)
+        Return CustomerData.GetCustomerTreeInformations_ByName(Name, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     Public Shared Function GetCustomerTreeInformations_ByID(ByVal custID As Integer) As System.Data.DataSet
-        Return ContactData.GetCustomerTreeInformations_ByID(custID)
+        Return CustomerData.GetCustomerTreeInformations_ByID(custID, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
 
     Public Shared Function SelectCustomer_Tree(ByVal Sub_ID As Integer) As System.Data.DataTable
-        Return ContactData.SelectCustomer_Tree(Sub_ID)
+        Return CustomerData.SelectCustomer_Tree(Sub_ID, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     ''' <summary>
@@ -320,27 +322,27 @@ Public Class Contract
     ''' UpdateCustomerTree take it as a String.
     ''' </summary>
     Public Shared Function SelectCustomer_TreeByNode(ByVal Node_ID As Integer) As System.Data.DataTable
-        Return ContactData.SelectCustomer_TreeByNode(Node_ID) 
+        Return CustomerData.SelectCustomer_TreeByNode(Node_ID, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID) 
     End Function
     Public Shared Function SelectCustomer_TreeLevel(ByVal Node_ID As Integer) As System.Data.DataTable
-        Return ContactData.SelectCustomer_TreeLevel(Node_ID)
+        Return CustomerData.SelectCustomer_TreeLevel(Node_ID, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
      Public Shared Function SelectCustomer_TreeAll() As System.Data.DataTable
-        Return ContactData.SelectCustomer_TreeAll()
+        Return CustomerData.SelectCustomer_TreeAll(PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
 
     Public Shared Function GetCustomerInformations_ByPhone(ByVal PhoneNo As String) As System.Data.DataSet
-        Return ContactData.SelectCustomerInformations_ByPhone(PhoneNo)
+        Return CustomerData.SelectCustomerInformations_ByPhone(PhoneNo, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     Public Shared Function GetCustomer_ByGroupID(ByVal CustGrpNo As Integer) As System.Data.DataSet
-        Return ContactData.SelectCustomer_ByGroupID(CustGrpNo)
+        Return CustomerData.SelectCustomer_ByGroupID(CustGrpNo, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     Public Shared Function GetLastSrl_Customer() As Integer
-        Return ContactData.SelectLastSrl_Customer()
+        Return CustomerData.SelectLastSrl_Customer(PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     ''' <summary>
@@ -350,30 +352,30 @@ Public Class Contract
     ''' </summary>
     Public Shared Function CheckIfTaxFreeTheCustomer(ByVal UserID) As Integer
 
-        Return ContactData.CheckIfTaxFreeTheCustomer(UserID)
+        Return CustomerData.CheckIfTaxFreeTheCustomer(UserID, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
 
     End Function
 
     Public Shared Function SelectAll_CustomerInformationByID() As System.Data.DataTable
 
-        Return ContactData.SelectAll_CustomerInformationByID()
+        Return CustomerData.SelectAll_CustomerInformationByID(PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
 
     End Function
 
     Public Shared Function SelectAll_CustomerInformation() As System.Data.DataTable
 
-        Return ContactData.SelectAll_CustomerInformation()
+        Return CustomerData.SelectAll_CustomerInformation(PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
 
     End Function
     Public Shared Function Max_treeID() As Integer
 
-        Return ContactData.Max_treeID()
+        Return CustomerData.Max_treeID(PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
 
     End Function
 
     Public Shared Function InsertCust_Gift(ByVal Cust_No As Integer, ByVal Cust_giftValue As Decimal, ByVal Cust_TotalInv As Decimal, ByVal Create_Date As Date)
 
-        Return ContactData.InsertCust_Gift(Cust_No, Cust_giftValue, Cust_TotalInv, Create_Date)
+        Return CustomerData.InsertCust_Gift(Cust_No, Cust_giftValue, Cust_TotalInv, Create_Date, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
 
     End Function
     ''' <summary>
@@ -382,7 +384,7 @@ Public Class Contract
     ''' </summary>
     Public Shared Function InsertCustomerTree(ByVal ID As Integer, ByVal Sub_ID As Integer, ByVal Level_ID As Integer, ByVal Main_ID As Integer, ByVal Tree_ID As Integer, ByVal Node_ID As String)
 
-        Return ContactData.InsertCustomerTree(ID, Sub_ID, Level_ID, Main_ID, Tree_ID, Node_ID)
+        Return CustomerData.InsertCustomerTree(ID, Sub_ID, Level_ID, Main_ID, Tree_ID, Node_ID, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
 
     End Function
     ''' <summary>
@@ -391,7 +393,7 @@ Public Class Contract
     ''' </summary>
     Public Shared Function InsertCustomerTree_Setting(ByVal Sub_ID As Integer, ByVal Level As Integer, ByVal Main_ID As Integer, ByVal NodeID As String, ByVal Up_Tolevel As Integer, ByVal Level1 As Double, ByVal Level2 As Double, ByVal Level3 As Double, ByVal Level4 As Double, ByVal Level5 As Double, ByVal All_level As Double, ByVal G_St As Integer, ByVal P_St As Integer)
 
-        Return ContactData.InsertCustomerTree_Setting(Sub_ID, Level, Main_ID, NodeID, Up_Tolevel, Level1, Level2, Level3, Level4, Level5, All_level, G_St, P_St)
+        Return CustomerData.InsertCustomerTree_Setting(Sub_ID, Level, Main_ID, NodeID, Up_Tolevel, Level1, Level2, Level3, Level4, Level5, All_level, G_St, P_St, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
 
     End Function
 
@@ -402,21 +404,21 @@ Public Class Contract
     ''' </summary>
     Public Shared Function UpdateCustomerTree_Setting(ByVal Sub_ID As Integer, ByVal Up_Tolevel As Integer, ByVal Level1 As Double, ByVal Level2 As Double, ByVal Level3 As Double, ByVal Level4 As Double, ByVal Level5 As Double, ByVal All_level As Double, ByVal G_St As Integer, ByVal P_St As Integer)
 
-        Return ContactData.UpdateCustomerTree_Setting(Sub_ID, Up_Tolevel, Level1, Level2, Level3, Level4, Level5, All_level, G_St, P_St)
+        Return CustomerData.UpdateCustomerTree_Setting(Sub_ID, Up_Tolevel, Level1, Level2, Level3, Level4, Level5, All_level, G_St, P_St)
 
     End Function
 
     Public Shared Function DeletCustomerTree(ByVal Sub_ID As Integer)
 
-        Return ContactData.DeletCustomerTree(Sub_ID)
+        Return CustomerData.DeletCustomerTree(Sub_ID, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
 
     End Function
 
     Public Shared Function UpdateCustomerTree(ByVal ID As Integer, ByVal Sub_ID As Integer, ByVal Level_ID As Integer, ByVal Main_ID As Integer, ByVal Tree_ID As Integer, ByVal Node_ID As String)
-        Return ContactData.UpdateCustomerTree(ID, Sub_ID, Level_ID, Main_ID, Tree_ID, Node_ID)
+        Return CustomerData.UpdateCustomerTree(ID, Sub_ID, Level_ID, Main_ID, Tree_ID, Node_ID, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function UpdateCustomerTree_Setting2(ByVal Cust_ID As Integer, ByVal Level As Integer, ByVal Main_ID As Integer, ByVal NodeID As String)
-        Return ContactData.UpdateCustomerTree_Setting2(Cust_ID, Level, Main_ID, NodeID)
+        Return CustomerData.UpdateCustomerTree_Setting2(Cust_ID, Level, Main_ID, NodeID)
     End Function
 
     ''' <summary>
@@ -424,26 +426,26 @@ Public Class Contract
     ''' and callers must cast it.
     ''' </summary>
     Public Shared Function GetAll_CustomerTree()
-        Return ContactData.GetAll_CustomerTree()
+        Return CustomerData.GetAll_CustomerTree()
     End Function
 
     Public Shared Function GetAll_CustomerTreeSetting(ByVal Cust_ID As Integer)
-        Return ContactData.GetAll_CustomerTreeSetting(Cust_ID)
+        Return CustomerData.GetAll_CustomerTreeSetting(Cust_ID)
     End Function
 
     Public Shared Function SelectAll_CustomerInformations_HaveCar() As System.Data.DataTable
 
-        Return ContactData.SelectAll_CustomerInformations_HaveCar()
+        Return CustomerData.SelectAll_CustomerInformations_HaveCar(PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
 
     End Function
     Public Shared Function SelectCustByCard(ByVal Card) As System.Data.DataTable
 
-        Return ContactData.SelectCustByCard(Card)
+        Return CustomerData.SelectCustByCard(Card, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
 
     End Function
     Public Shared Function SelectPointsCardNumber(ByVal UserID) As String
 
-        Return ContactData.SelectPointsCardNumber(UserID)
+        Return CustomerData.SelectPointsCardNumber(UserID)
 
     End Function
 
@@ -454,7 +456,7 @@ Public Class Contract
     ''' </summary>
     Public Shared Function SelectCountPointsCardNumber(ByVal PointsCard As String) As Integer
 
-        Return ContactData.SelectCountPointsCardNumber(PointsCard)
+        Return CustomerData.SelectCountPointsCardNumber(PointsCard, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
 
     End Function
     ''' <summary>
@@ -463,13 +465,13 @@ Public Class Contract
     ''' </summary>
     Public Shared Function UpdateCustomerPointsCard(ByVal ID As Integer, ByVal PointsCard As String) As Boolean
 
-        Return ContactData.UpdateCustomerPointsCard(ID, PointsCard)
+        Return CustomerData.UpdateCustomerPointsCard(ID, PointsCard)
 
     End Function
 
     Public Shared Function AddNewPointCard(ByVal PointsCard As String) As Boolean
 
-        Return ContactData.AddNewPointCard(PointsCard)
+        Return CustomerData.AddNewPointCard(PointsCard)
 
     End Function
 

@@ -118,7 +118,7 @@ Partial Public Class PrintCrystalReport
 
         Dim dt As New DataSet
 
-        dt = Serial.SelectSalesReportSerial(SreialID, Prodact)
+        dt = POSDataAccess.SerialDataAccess.SelectSalesReportSerial(SreialID, Prodact)
         Dim x As New ReportDocument
 
         Dim r As New MoveSerial

@@ -97,7 +97,7 @@ Partial Public Class PrintCrystalReport
     Public Shared Function PrintTransMasterAndDetails(ByVal MasterID As Integer, ByVal FromStore As Integer, ByVal ToStore As Integer, ByVal A4 As Boolean)
         Dim dt1 As New DataTable
 
-        dt1 = Trans.GetAllDataByMasterID(MasterID, FromStore, ToStore)
+        dt1 = POSDataAccess.TransDataAccess.GetAllDataByMasterID(MasterID, FromStore, ToStore)
         Dim report As New ReportDocument
         Dim reportSource
         If A4 = True Then

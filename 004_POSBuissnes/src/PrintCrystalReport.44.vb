@@ -11,7 +11,7 @@ Partial Public Class PrintCrystalReport
     ''' </summary>
     Public Shared Function PrinSerial1111(ByVal SreialID As String, ByVal Prodact As String)
         Dim DS As New DataSet
-        DS = Serial.SelectSalesReportSerial(SreialID, Prodact)
+        DS = POSDataAccess.SerialDataAccess.SelectSalesReportSerial(SreialID, Prodact)
         Dim MyRpt As New ReportDocument
         If LanguageOfReportInSalesReportPage = 1 Then
             MyRpt.Load("Rpt\MoveSerial.rpt", OpenReportMethod.OpenReportByDefault)

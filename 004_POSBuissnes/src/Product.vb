@@ -987,7 +987,7 @@ Public Class Product
     ''' Uses the same positional list again, for the Excel insert-only path.
     ''' </summary>
     Public Function AddProduct_FromExcel()
-        Return ProductData.AddProduct_FromExcel(_pID, _pBarcode, _pSrlNo, _pAName, _pUnitNo, _pCatNo, _pSubCatNo, _pStoreNo, _pTax, _pPrice1, _pPrice2, _pPrice3, _pCurrentQty, _pMinQty, _pMaxQty, _pNotes, _pStartQnty, _pCost,
+        Return ProductData.AddUpdateProduct_FromExcel(_pID, _pBarcode, _pSrlNo, _pAName, _pUnitNo, _pCatNo, _pSubCatNo, _pStoreNo, _pTax, _pPrice1, _pPrice2, _pPrice3, _pCurrentQty, _pMinQty, _pMaxQty, _pNotes, _pStartQnty, _pCost,
                                         _pPoints, _P_Services, _P_Discount, _P_EDesc, _P_IsActive, _P_IsVisible, _P_ImagePath, _Product_Quantity, _IsScale, _UpperDiscount, _firstCost, _lastcost, _LowerCost, _HeightCost, _DisplayScreenImagePath, _SuppID, _ValidPeriod, _QtyLessThanZero, _DeductedExpense, _DateDayCount, _EBT, _RequestID, _CompID, _BranchID)
     End Function
     ''' <summary>

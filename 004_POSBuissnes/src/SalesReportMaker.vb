@@ -212,7 +212,7 @@ Public Class SalesReportMaker
         Return SalesReportMakerDataAcces.dtGetSlaveInvInformationRpt(Invoice_No, sConditionTax, sConditionItemBarcode, cbxAllInvoiceStatus, WithTax, Salepricetype, point_No, Sub_Cat_ID, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function dtGetSlaveInvInformationItem(Invoice_No) As DataTable
-        Return SalesReportMakerDataAcces.dtGetSlaveInvInformationItem(Invoice_No)
+        Return SalesReportMaker_CustomerCarsDataAcces.dtGetSlaveInvInformationItem(Invoice_No)
     End Function
 
     Public Shared Function dtMasterInvoicesInformationByInvoiceNumber(Invoice_No, Invoice_No2) As DataTable
@@ -319,7 +319,7 @@ Public Class SalesReportMaker
         Return SalesReportMakerDataAcces.PrintAlternativeItema(PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function dtAllInformationForAntieAnnes(StartDate As Object, EndDate As Object, StartTime As Object, EndTime As Object)
-        Return SalesReportMakerDataAcces.dtAllInformationForAntieAnnes(StartDate, EndDate, StartTime, EndTime)
+        Return SalesReportMakerDataAcces.dtAllInformationForSolleLix(StartDate, EndDate, StartTime, EndTime, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function Get_ReportOfGropSales(StartDate, EndDate, StarTime, EndTime, SubCate, StoreNo, BranchNo) As DataTable
         Get_ReportOfGropSales = SalesReportMakerDataAcces.SelectGet_ReportOfGropSales(StartDate, EndDate, StarTime, EndTime, SubCate, StoreNo, BranchNo)
@@ -570,6 +570,9 @@ Public Class SalesReportMaker
         Return SalesReportMakerDataAcces.DT_CustInfo_Server(ConstrServer, OutLetId, BranchID)
     End Function
     '##################################################################
+    Public Shared Function dtAllInformationForSolleLix(StartDate As Object, EndDate As Object, StartTime As Object, EndTime As Object)
+        Return SalesReportMakerDataAcces.dtAllInformationForSolleLix(StartDate, EndDate, StartTime, EndTime, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
+    End Function
     Public Shared Function UpdateCost(Date1, Date2) As Boolean
         Return SalesReportMakerDataAcces.UpdateCost(Date1, Date2)
     End Function

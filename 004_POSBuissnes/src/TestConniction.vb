@@ -5,7 +5,7 @@ Imports POSDataAccess
 Public Class TestConniction
 
     Public Shared Function TestSqlConn() As Boolean
-        Return CheckConniction.TestConniction
+        Return CheckConniction.TestConnection
     End Function
     ''' <summary>
     ''' Uses the connection string supplied by the caller.
@@ -17,12 +17,12 @@ Public Class TestConniction
         Return CheckConniction.CloseAllConnections(DBName)
     End Function
     Public Shared Function TestConnictionMdfConn() As String
-        Return CheckConniction.TestConnictionMdfConn
+        Return CheckConniction.TestConnectionMdfConn
     End Function
     Public Shared Function TestConnictionServer() As String
-        Return CheckConniction.TestConnictionServer
+        Return CheckConniction.TestConnectionServer
     End Function
     Public Shared Function DemoConniction() As Boolean
-        Return CheckConniction.DemoConniction
+        Return CheckConniction.DemoConnection
     End Function
 End Class

@@ -1,6 +1,6 @@
 Imports System.Data.SqlClient
 
-Public Class CustomerData
+Partial Public Class CustomerData
     Public Shared Function GetMaxCustID(ByVal CompID As Integer, ByVal BranchID As Integer, Optional ByVal IsEBT As Boolean = False) As Integer
         Dim MyConnection As New SqlConnection(SharedModule.ConStr)
         Dim CMD As New SqlCommand

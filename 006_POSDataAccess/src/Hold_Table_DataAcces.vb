@@ -7,41 +7,9 @@ Imports System.Data.SqlClient
 ''' </summary>
 Public Class Hold_Table_DataAcces
 
-    ''' <summary>Runs a query; p holds name, value pairs. Nothing becomes DBNull.</summary>
-    Private Shared Function Fill(ByVal Sql As String, ByVal ParamArray p() As Object) As DataTable
-        Dim dt As New DataTable
-        Using con As New SqlConnection(SharedModule.ConStr), cmd As New SqlCommand(Sql, con)
-            For i As Integer = 0 To p.Length - 2 Step 2
-                cmd.Parameters.AddWithValue(CStr(p(i)), If(p(i + 1), DBNull.Value))
-            Next
-            Using da As New SqlDataAdapter(cmd)
-                da.Fill(dt)
-            End Using
-        End Using
-        Return dt
-    End Function
-
-    ''' <summary>Runs a command; False when it fails.</summary>
+    ''' <summary>True when the command ran.</summary>
     Private Shared Function Exec(ByVal Sql As String, ByVal ParamArray p() As Object) As Boolean
-        Try
-            Using con As New SqlConnection(SharedModule.ConStr), cmd As New SqlCommand(Sql, con)
-                For i As Integer = 0 To p.Length - 2 Step 2
-                    cmd.Parameters.AddWithValue(CStr(p(i)), If(p(i + 1), DBNull.Value))
-                Next
-                con.Open()
-                cmd.ExecuteNonQuery()
-            End Using
-            Return True
-        Catch ex As Exception
-            Debug.Print(ex.Message)
-            Return False
-        End Try
-    End Function
-
-    Private Shared Function Scalar(ByVal Sql As String, ByVal ParamArray p() As Object) As Object
-        Dim dt As DataTable = Fill(Sql, p)
-        If dt.Rows.Count = 0 Then Return DBNull.Value
-        Return dt.Rows(0)(0)
+        Return ExecCount(Sql, p) >= 0
     End Function
 
 #Region "Delivery holds"

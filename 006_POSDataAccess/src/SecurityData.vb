@@ -7,33 +7,9 @@ Imports System.Data.SqlClient
 ''' </summary>
 Public Class SecurityData
 
-    Private Shared Function Fill(ByVal Sql As String, ByVal ParamArray p() As Object) As DataTable
-        Dim dt As New DataTable
-        Using con As New SqlConnection(SharedModule.ConStr), cmd As New SqlCommand(Sql, con)
-            For i As Integer = 0 To p.Length - 2 Step 2
-                cmd.Parameters.AddWithValue(CStr(p(i)), If(p(i + 1), DBNull.Value))
-            Next
-            Using da As New SqlDataAdapter(cmd)
-                da.Fill(dt)
-            End Using
-        End Using
-        Return dt
-    End Function
-
     ''' <summary>True when at least one row was changed.</summary>
     Private Shared Function Exec(ByVal Sql As String, ByVal ParamArray p() As Object) As Boolean
-        Try
-            Using con As New SqlConnection(SharedModule.ConStr), cmd As New SqlCommand(Sql, con)
-                For i As Integer = 0 To p.Length - 2 Step 2
-                    cmd.Parameters.AddWithValue(CStr(p(i)), If(p(i + 1), DBNull.Value))
-                Next
-                con.Open()
-                Return cmd.ExecuteNonQuery() > 0
-            End Using
-        Catch ex As Exception
-            Debug.Print(ex.Message)
-            Return False
-        End Try
+        Return ExecCount(Sql, p) > 0
     End Function
 
     Private Shared ReadOnly Property Point() As Object
