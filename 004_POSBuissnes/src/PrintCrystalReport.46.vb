@@ -18,9 +18,9 @@ Partial Public Class PrintCrystalReport
     Public Shared Sub PrintOrder_PriceWithoutTDS(OrderNo, nTableNumber, point_No, CompanyIncludeTax, bSysIsAutoRepair, CarInformation)
         If bSysIsAutoRepair Then
             If OrderNumberingMethod = 0 And nTableNumber <> -1 Then
-                PrintOrder_PriceWithoutTDSAutoRepairt(OrderNo, True, nTableNumber, point_No, "", CompanyIncludeTax, CarInformation)
+                PrintOrder_PriceWithoutTDS_Print(OrderNo, True, nTableNumber, point_No, "", CompanyIncludeTax)
             Else
-                PrintOrder_PriceWithoutTDSAutoRepairt(OrderNo, False, POSDataAccess.PrintCrystalReportDataAcces.GetMaxInvoice(r_CompID, r_BranchID), point_No, "", CompanyIncludeTax, CarInformation)
+                PrintOrder_PriceWithoutTDS_Print(OrderNo, False, POSDataAccess.PrintCrystalReportDataAcces.GetMaxInvoice(r_CompID, r_BranchID), point_No, "", CompanyIncludeTax)
             End If
         Else
             If OrderNumberingMethod = 0 And nTableNumber <> -1 Then
@@ -40,18 +40,18 @@ Partial Public Class PrintCrystalReport
                                                              bSysIsAutoRepair As Boolean, CarInformation As String)
         If bSysIsAutoRepair = True Then
             If InvoiceID = -1 Then
-                PrintDetailsOfInvoiceByInvoiceIDWhitoutTDSAutoRepair(POSDataAccess.PrintCrystalReportDataAcces.GetMaxInvoice(r_CompID, r_BranchID), point_No, CompanyIncludeTax, CarInformation)
+                PrintDetailsOfInvoiceByInvoiceIDWhitoutTDSAutoRepair1111(POSDataAccess.PrintCrystalReportDataAcces.GetMaxInvoice(r_CompID, r_BranchID), point_No, CompanyIncludeTax, CarInformation)
                 ChangeQuantityDataAcces.IncreaseNumberOfPrintOfInvoice(POSDataAccess.PrintCrystalReportDataAcces.GetMaxInvoice(r_CompID, r_BranchID))
             Else
-                PrintDetailsOfInvoiceByInvoiceIDWhitoutTDSAutoRepair(InvoiceID, point_No, CompanyIncludeTax, CarInformation)
+                PrintDetailsOfInvoiceByInvoiceIDWhitoutTDSAutoRepair1111(InvoiceID, point_No, CompanyIncludeTax, CarInformation)
                 ChangeQuantityDataAcces.IncreaseNumberOfPrintOfInvoice(InvoiceID)
             End If
         Else
             If InvoiceID = -1 Then
-                PrintDetailsOfInvoiceByInvoiceIDWhitoutTDS(POSDataAccess.PrintCrystalReportDataAcces.GetMaxInvoice(r_CompID, r_BranchID), point_No, CompanyIncludeTax, r_CompID, r_BranchID)
+                PrintDetailsOfInvoiceByInvoiceID_FromRestMain(POSDataAccess.PrintCrystalReportDataAcces.GetMaxInvoice(r_CompID, r_BranchID), point_No, CompanyIncludeTax)
                 ChangeQuantityDataAcces.IncreaseNumberOfPrintOfInvoice(POSDataAccess.PrintCrystalReportDataAcces.GetMaxInvoice(r_CompID, r_BranchID))
             Else
-                PrintDetailsOfInvoiceByInvoiceIDWhitoutTDS(InvoiceID, point_No, CompanyIncludeTax, r_CompID, r_BranchID)
+                PrintDetailsOfInvoiceByInvoiceID_FromRestMain(InvoiceID, point_No, CompanyIncludeTax)
                 ChangeQuantityDataAcces.IncreaseNumberOfPrintOfInvoice(InvoiceID)
             End If
         End If
@@ -101,32 +101,32 @@ Partial Public Class PrintCrystalReport
                             ' other value splits the order per printer.
                             If PrintInternalReportOfHoldTable = 1 And nR_ID <> -1 And CloseTable = False Then
                                 If 1 = PrintTypeOfKitchenPrinterName Then
-                                    PrintInternalCrystalReports(PosNo)
+                                    DivisionTheOrder(PrintKitchenLanguage, nR_ID)
                                 Else
-                                    DivisionTheOrder()
+                                    DivisionTheOrder(PrintKitchenLanguage, nR_ID)
                                 End If
                             ElseIf nR_ID = -1 And CloseTable = False Then
                                 If 1 = PrintTypeOfKitchenPrinterName Then
-                                    PrintInternalCrystalReports(PosNo)
+                                    DivisionTheOrder(PrintKitchenLanguage, nR_ID)
                                 Else
-                                    DivisionTheOrder()
+                                    DivisionTheOrder(PrintKitchenLanguage, nR_ID)
                                 End If
                             End If
                         Else
-                            If OHold = -1 Then DivisionTheOrder()
+                            If OHold = -1 Then DivisionTheOrder(PrintKitchenLanguage, nR_ID)
                         End If
                     Else
                         If PrintInternalReportOfHoldTable = 1 And nR_ID <> -1 And CloseTable = False Then
                             If 1 = PrintTypeOfKitchenPrinterName Then
-                                PrintInternalCrystalReports(PosNo)
+                                DivisionTheOrder(PrintKitchenLanguage, nR_ID)
                             Else
-                                DivisionTheOrder()
+                                DivisionTheOrder(PrintKitchenLanguage, nR_ID)
                             End If
                         ElseIf nR_ID = -1 And CloseTable = False Then
                             If 1 = PrintTypeOfKitchenPrinterName Then
-                                PrintInternalCrystalReports(PosNo)
+                                DivisionTheOrder(PrintKitchenLanguage, nR_ID)
                             Else
-                                DivisionTheOrder()
+                                DivisionTheOrder(PrintKitchenLanguage, nR_ID)
                             End If
                         End If
                     End If
@@ -147,6 +147,20 @@ Partial Public Class PrintCrystalReport
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Prints invoice MaxInv, or the latest invoice when MaxInv is 0, and counts the print.
+    ''' </summary>
+    Public Shared Sub PrintDetailsOfTheLastInvoice(PrintA4 As Boolean, PosNo As Integer, CompanyIncludeTax As Boolean, bSysIsAutoRepair As Boolean, CarInformation As String,
+                                                   CompID As Integer, BranchID As Integer, MaxInv As Integer)
+        If MaxInv = 0 Then MaxInv = POSDataAccess.PrintCrystalReportDataAcces.GetMaxInvoice(CompID, BranchID)
+        If bSysIsAutoRepair Then
+            PrintDetailsOfInvoiceByInvoiceIDAutoRepair1111(MaxInv, PrintA4, "", PosNo, CompanyIncludeTax, CarInformation)
+        Else
+            PrintDetailsOfInvoiceByInvoiceID(MaxInv, PrintA4, "", PosNo, CompanyIncludeTax, CompID, BranchID)
+        End If
+        ChangeQuantityDataAcces.IncreaseNumberOfPrintOfInvoice(MaxInv)
+    End Sub
+
     Public Shared Sub PrintDetailsOfTheLastInvoiceBySetting(PosNo As Integer, PrintA4 As Boolean, InvoiceID As Integer, PrintByTheFormAll As Boolean, CompanyIncludeTax As Boolean)
         ' With InvoiceID -1, PrintInvoice = 1 and PrintByTheFormAll set, both this print and the
         ' one at the end run.
@@ -165,7 +179,7 @@ Partial Public Class PrintCrystalReport
     ''' </summary>
     Public Shared Sub PrintOrder_PriceWithoutTDSPre(LetterInTheHoldBuissnes As Object, nTableNumber As Object, CompanyIncludeTax As Object, CustomerTaxFree As Object, Optional TypePrice As Object = 0)
         If nTableNumber <> -1 Then
-            PrintOrder_PriceWithoutTDSPrea(LetterInTheHoldBuissnes, True, nTableNumber, "", CompanyIncludeTax, CustomerTaxFree, TypePrice)
+            PrintOrder_PriceWithoutTDS_Print(True, True, nTableNumber, POSDataAccess.SharedModule.PointNumber, "", CompanyIncludeTax)
         Else
         End If
     End Sub
@@ -174,7 +188,7 @@ Partial Public Class PrintCrystalReport
     ''' </summary>
     Public Shared Sub PrintOrder_PriceWithoutTDSPre2(LetterInTheHoldBuissnes2, nTableNumber, CompanyIncludeTax, CustomerTaxFree)
         If nTableNumber = -1 Then
-            PrintOrder_PriceWithoutTDSPrea(LetterInTheHoldBuissnes2, True, nTableNumber, "", CompanyIncludeTax, CustomerTaxFree, 0)
+            PrintOrder_PriceWithoutTDS_Print(True, True, nTableNumber, POSDataAccess.SharedModule.PointNumber, "", CompanyIncludeTax)
         Else
         End If
     End Sub
@@ -590,7 +604,7 @@ Partial Public Class PrintCrystalReport
     End Function
 
     Public Shared Sub PrintTheLastReturnInvoiceBySetting()
-        PrintTheLastReturnInvoice(-1, -1)
+        PrintTheReturnInvoice(ReturnsProductDataAcces.GetInvoiceNoOfLastReturn())
     End Sub
 
     Public Shared Function DeleteItemFromSlaveTableByHoldNumber(Barcode As String, HoldNumber As Integer)

@@ -130,4 +130,7 @@ Public Class ReturnsProduct
     Public Shared Function Get_MaxInvoiceNoReturnFromMasterInvoiceReturn() As Integer
         Return ReturnsProductDataAcces.GetMaxMaster_ReturnsProductID
     End Function
+    Public Shared Function Get_InfoReturnProductSlave(ByVal ReturnNo As Integer) As DataTable
+        Return ReturnsProductDataAcces.Get_InfoReturnProductSlave(ReturnNo)
+    End Function
 End Class

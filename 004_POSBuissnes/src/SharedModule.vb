@@ -187,6 +187,11 @@ Module SharedModule
     ''' <summary>
     ''' 1 - TakeAway     2 - Delivery 3 - Table .. (Order)
     ''' </summary>
+    ''' <summary>The values of TypeOfInvoiceOnClickButtonPrintInvoice: 0 prints the invoice with the tax details.</summary>
+    Public Enum TypeOfInvoice As Integer
+        NormalTwoPrintInvoice = 0
+    End Enum
+
     Public Enum OrderType As Integer
         ''' <summary>
         ''' Numbering starts at 1, so an uninitialised Integer (0) matches no member. Order (4) is

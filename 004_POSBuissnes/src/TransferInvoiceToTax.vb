@@ -217,6 +217,9 @@ Public Class TransferInvoiceToTax
         End Set
     End Property
 
+    ''' <summary>Set when the seller is not under tax, so the invoice is sent as an income invoice.</summary>
+    Public Property IncomeInvoice As Boolean
+
     Private Shared _ReturnInvoiceWithoutReferenceInvoice As Boolean = False
     Public Property ReturnInvoiceWithoutReferenceInvoice() As Boolean
         Get

@@ -613,7 +613,7 @@ Public Class clsShared
         Dim _boolRemoveAllOffes As Boolean = False
         Dim _stCompInfo As stCompanyInfo
         Try
-            _boolRemoveAllOffes = Hold_Table.DeleteAllOffers(1000, _stCompInfo.compId, _stCompInfo.branchId)
+            _boolRemoveAllOffes = Hold_Table.DeleteAllBlack(1000, _stCompInfo.compId, _stCompInfo.branchId)
 
         Catch ex As Exception
             Debug.Print(ex.Message)

@@ -209,4 +209,28 @@ inner join products P on P.P_ID=F.P_ID and P.CompID=F.CompID and P.BranchID=F.Br
         Return Result
     End Function
 
+    ''' <summary>Changes a flavor row; company and branch stay as stored.</summary>
+    Public Function Flavors_Update(ByVal F_ID As Integer, ByVal P_ID As String, ByVal F_Layer As Integer, ByVal F_ADesc As String, ByVal F_EDesc As String, ByVal F_Cost As Double, ByVal F_IsActive As Boolean,
+                                   ByVal F_IsVisible As Boolean, ByVal F_ImagePath As String, ByVal F_Min_Qnty As Integer, ByVal F_Max_Qnty As Integer, ByVal F_Current_Qnty As Integer, ByVal F_Points As Integer,
+                                   ByVal F_Price As Double, ByVal F_IsAnotherItem As Boolean, ByVal F_Barcode As String, ByVal ShowInPurchases As Integer, ByVal RequiredFlavor As Integer, ByVal MaximumFlavor As Integer) As Boolean
+        Return ExecCount("UPDATE Flavors SET P_ID = @P_ID, F_Layer = @F_Layer, F_ADesc = @F_ADesc, F_EDesc = @F_EDesc, F_Cost = @F_Cost, F_IsActive = @F_IsActive, F_IsVisible = @F_IsVisible, " &
+                         "F_ImagePath = @F_ImagePath, F_Min_Qnty = @F_Min_Qnty, F_Max_Qnty = @F_Max_Qnty, F_Current_Qnty = @F_Current_Qnty, F_Points = @F_Points, F_Price = @F_Price, " &
+                         "F_IsAnotherItem = @F_IsAnotherItem, F_Barcode = @F_Barcode, ShowInPurchases = @ShowInPurchases, RequiredFlavor = @RequiredFlavor, MaximumFlavor = @MaximumFlavor WHERE F_ID = @F_ID",
+                         "@F_ID", F_ID, "@P_ID", P_ID, "@F_Layer", F_Layer, "@F_ADesc", F_ADesc, "@F_EDesc", F_EDesc, "@F_Cost", F_Cost, "@F_IsActive", F_IsActive, "@F_IsVisible", F_IsVisible,
+                         "@F_ImagePath", F_ImagePath, "@F_Min_Qnty", F_Min_Qnty, "@F_Max_Qnty", F_Max_Qnty, "@F_Current_Qnty", F_Current_Qnty, "@F_Points", F_Points, "@F_Price", F_Price,
+                         "@F_IsAnotherItem", F_IsAnotherItem, "@F_Barcode", F_Barcode, "@ShowInPurchases", ShowInPurchases, "@RequiredFlavor", RequiredFlavor, "@MaximumFlavor", MaximumFlavor) > 0
+    End Function
+
+    Public Function Flavors_Delete(ByVal F_ID As Integer) As Integer
+        Return If(ExecCount("DELETE FROM Flavors WHERE F_ID = @F_ID", "@F_ID", F_ID) >= 0, SaveType.Deleted, SaveType.RetarnError)
+    End Function
+
+    ''' <summary>The subcategories whose products have flavors; MyWhere and MyOrder are SQL text as for Flavors_Search.</summary>
+    Public Function Flavors_SelectSubCat(ByVal MyWhere As String, ByVal MyOrder As String) As DataSet
+        Dim DS As New DataSet
+        DS.Tables.Add(Fill("SELECT DISTINCT SubCategories.Sub_Cat_ID, SubCategories.Sub_Cat_ADesc, SubCategories.Sub_Cat_EDesc FROM SubCategories " &
+                           "INNER JOIN Products ON Products.P_SubCat_No = SubCategories.Sub_Cat_ID INNER JOIN Flavors ON Flavors.P_ID = Products.P_Barcode where 1=1 " & MyWhere & " " & MyOrder))
+        Return DS
+    End Function
+
 End Class

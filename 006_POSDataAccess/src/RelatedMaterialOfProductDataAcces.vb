@@ -358,4 +358,19 @@ Public Class RelatedMaterialOfProductDataAcces
         Return dt
     End Function
 
+    ''' <summary>Changes the quantity of a part of a product; the product's cost moves by the change times the part's cost.</summary>
+    Public Shared Function updateBorcod(ByVal P_Barcod As Object, ByVal Barcod_Altrat As Object, ByVal Quntity As Object, ByVal Sub_Cat_ID As Object) As Boolean
+        Return ExecCount("UPDATE Products SET P_Cost = P_Cost + (SELECT ISNULL(P_Cost, 0) FROM Products WHERE P_Id = @Barcod_Altrat) * " &
+                         "(@Quntity - ISNULL((SELECT Quntity FROM Altratv_item_of_prodact WHERE P_Barcod = @P_Barcod AND Barcod_Altrat = @Barcod_Altrat), 0)) WHERE P_Id = @P_Barcod; " &
+                         "UPDATE Altratv_item_of_prodact SET Quntity = @Quntity, Sub_Cat_ID = @Sub_Cat_ID WHERE P_Barcod = @P_Barcod AND Barcod_Altrat = @Barcod_Altrat",
+                         "@P_Barcod", P_Barcod, "@Barcod_Altrat", Barcod_Altrat, "@Quntity", Quntity, "@Sub_Cat_ID", Sub_Cat_ID) > 0
+    End Function
+
+    ''' <summary>The parts of a product with their quantity in the store.</summary>
+    Public Shared Function GetSubProductStore(ByVal P_Barcod As String, ByVal StoreNo As Integer) As DataTable
+        Return Fill("SELECT p.P_ADesc AS Subproduct, a.Quntity, a.Barcod_Altrat, a.Sub_Cat_ID, ISNULL(m.P_Current_Qnty, 0) AS StoreQty FROM Altratv_item_of_prodact a " &
+                    "INNER JOIN Products p ON a.Barcod_Altrat = p.P_Barcode AND a.BranchID = p.BranchID AND a.CompID = p.CompID " &
+                    "LEFT JOIN MultiStoreQuantity m ON m.ProductNo = p.P_ID AND m.StoreNo = @StoreNo WHERE a.P_Barcod = @P_Barcod", "@P_Barcod", P_Barcod, "@StoreNo", StoreNo)
+    End Function
+
 End Class

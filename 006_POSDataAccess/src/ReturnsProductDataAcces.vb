@@ -252,4 +252,10 @@ Public Class ReturnsProductDataAcces
 
 
     End Function
+    ''' <summary>The sale invoice that the latest return refers to, or 0.</summary>
+    Public Shared Function GetInvoiceNoOfLastReturn() As Integer
+        Dim v As Object = Scalar("SELECT TOP 1 ReferanceInvoiceNo FROM MasterReturnsProduct ORDER BY Master_No DESC")
+        Return If(IsDBNull(v), 0, CInt(v))
+    End Function
+
 End Class
