@@ -47,9 +47,9 @@ Public Class Invoice
     Private _iQtyInHold As Double
     Private _IndexRowHold As Integer
 
-    Private stCompInfo As A_SharedClass.stCompanyInfo 'define a structure object
-    Private stPoint As A_SharedClass.stPointInfo 'define a structure object
-    Private oShared As New A_SharedClass
+    Private stCompInfo As clsShared.stCompanyInfo 'define a structure object
+    Private stPoint As clsShared.stPointInfo 'define a structure object
+    Private oShared As New clsShared
     '//////'itemName
     Private _iInv_No As Integer
     Private _iItem_Barcode As String
@@ -639,7 +639,7 @@ Public Class Invoice
         Try
             ' If the point info cannot be read, the error is ignored and ipoint_No keeps its
             ' earlier value, which is 0 after ResetValues.
-            stPoint = oShared.Get_PointInfo()
+            stPoint = clsShared.Get_PointInfo(PrintCrystalReport.r_BranchID)
             ipoint_No = stPoint.pointNo
         Catch ex As Exception
         End Try

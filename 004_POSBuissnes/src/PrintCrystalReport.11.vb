@@ -31,7 +31,7 @@ Partial Public Class PrintCrystalReport
 
             ' The point name read here is printed as the ComputerName parameter on every
             ' WithOutTimeCounter ticket.
-            stPoint = oShared.Get_PointInfo()
+            stPoint = clsShared.Get_PointInfo(r_BranchID)
 
             Dim strPointName As String = stPoint.pointName
 

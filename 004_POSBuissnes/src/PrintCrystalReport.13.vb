@@ -24,7 +24,7 @@ Partial Public Class PrintCrystalReport
         GetTable(dtOrderNew, dtDeleteOrder, dtAddOrder, DtHoldPrinting, HoldNumber, IsEmptydeleteorder)
         ' stPoint is shared state, refreshed on every call. Its pointName is printed as the
         ' computer name in the without-time-counter layout.
-        stPoint = oShared.Get_PointInfo()
+        stPoint = clsShared.Get_PointInfo(r_BranchID)
         Dim pointName As String = stPoint.pointName
 
         If DtHoldPrinting.Rows.Count > 0 Then

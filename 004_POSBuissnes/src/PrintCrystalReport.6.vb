@@ -234,7 +234,7 @@ Partial Public Class PrintCrystalReport
         'In Screen we don't know either the hold table or a takeaway
         'Retrieve information from holdtable or hold_table_slave
         '----------------------------------------------
-        If OrderType = A_SharedClass.enOrdersType.Takeway.ToString Then
+        If OrderType = clsShared.enOrdersType.Takeway.ToString Then
 
             POSDataAccess.PrintCrystalReportDataAcces.Get_LastInvoiceInformation(OrderNo, dt, PointId, "", "", -1, PrintKitchenLanguage)
 

@@ -32,9 +32,9 @@ Partial Public Class PrintCrystalReport
 #End Region
     Public Shared r_CompID, r_BranchID As Integer
     Public Shared LineNo As Integer = 0
-    Shared stCompInfo As A_SharedClass.stCompanyInfo
-    Shared stPoint As A_SharedClass.stPointInfo
-    Shared oShared As New A_SharedClass
+    Shared stCompInfo As clsShared.stCompanyInfo
+    Shared stPoint As clsShared.stPointInfo
+    Shared oShared As New clsShared
 
     ''' <summary>
     ''' Returns the report caption for the resource key Info, in the language chosen in the program

@@ -346,11 +346,11 @@ Public Class TransferInvoiceToTax
         ' these steps must run with the same current directory.
         Dim LocalTaxFilesFolderPath As String = Directory.GetCurrentDirectory() & "\TaxFilesFolder"
 
-        If A_SharedClass.IsExistingFolder(LocalTaxFilesFolderPath) Then
+        If clsShared.IsExistingFolder(LocalTaxFilesFolderPath) Then
             ' Save overwrites an existing file of the same name.
             xmlDoc.Save(LocalTaxFilesFolderPath & "\Invoice" & InvoiceNo & ".xml")
         Else
-            A_SharedClass.CreateFolder(LocalTaxFilesFolderPath)
+            clsShared.CreateFolder(LocalTaxFilesFolderPath)
             xmlDoc.Save(LocalTaxFilesFolderPath & "\Invoice" & InvoiceNo & ".xml")
         End If
 
@@ -963,12 +963,12 @@ Public Class TransferInvoiceToTax
     Private Shared Sub CreateInvoiceReturnFileXml(ByRef xmlDoc As XmlDocument, InvoiceNo As String)
         Dim LocalTaxFilesFolderPath As String = Directory.GetCurrentDirectory() & "\TaxFilesFolder"
 
-        If A_SharedClass.IsExistingFolder(LocalTaxFilesFolderPath) Then
+        If clsShared.IsExistingFolder(LocalTaxFilesFolderPath) Then
             ' Returns are saved as ReturnInvoice<n>.xml, so they never overwrite Invoice<n>.xml,
             ' which a later return may still need to read.
             xmlDoc.Save(LocalTaxFilesFolderPath & "\ReturnInvoice" & InvoiceNo & ".xml")
         Else
-            A_SharedClass.CreateFolder(LocalTaxFilesFolderPath)
+            clsShared.CreateFolder(LocalTaxFilesFolderPath)
             xmlDoc.Save(LocalTaxFilesFolderPath & "\ReturnInvoice" & InvoiceNo & ".xml")
         End If
 
