@@ -49,7 +49,7 @@ Public Class Frm_Update
         sr.Close()
         Dim Message As String = ""
 
-        Dim MyInfo As String = ClsbackUp.MyInfo()
+        Dim MyInfo As String = POSDataAccess.RestDataAcces.MyInfo()
 
         Dim Infos() As String = MyInfo.Split(";")
 
@@ -385,10 +385,10 @@ Public Class Frm_Update
         Dim objShell = CreateObject("shell.application")
 
         '////// Loop throughout all explorer windows
-        For Each windows In objShell.Windows
+        For Each w As Object In objShell.Windows
 
-            If windows.document.folder.self.Path = Dir1 Then
-                windows.Quit()
+            If w.document.folder.self.Path = Dir1 Then
+                w.Quit()
             End If
         Next
 

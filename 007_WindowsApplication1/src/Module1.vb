@@ -2,7 +2,7 @@ Imports System.Data.SqlClient
 Imports System.IO
 
 Module Module1
-    Private cryptKey As String = "CHANGE-ME-CRYPT-KEY"
+    Private cryptKey As String = "CRYPT_KEY_PLACEHOLDER"
     Private cryptIV() As Byte = {&HF0, &H3, &H2D, &H1D, &H0, &H4C, &HAD, &H3B}
     'CONNECTION STRING DECRYPT
     Public Function Decrypt(ByVal myText As String) As String
