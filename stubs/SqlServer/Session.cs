@@ -22,12 +22,18 @@ public class Session
     readonly TdsConnection T;
     public string Db, LoginDb; public SqliteConnection Conn; public int Spid;
     Frame frame = new();
-    bool noCount; int tranCount; long tranId; public long RowCount; public SqlError LastError;
+    bool noCount; int tranCount, tryDepth; long tranId; public long RowCount; public SqlError LastError;
     readonly HashSet<string> attached = new(StringComparer.OrdinalIgnoreCase);
     readonly Dictionary<string, List<(string name, string type, bool ident)>> colCache = new(StringComparer.OrdinalIgnoreCase);
 
     public Session(TdsConnection t) { T = t; Spid = Interlocked.Increment(ref Program.NextSpid); All[Spid] = this; }
     public void Close() { All.TryRemove(Spid, out _); Conn?.Dispose(); }
+    void Kill(int spid)
+    {
+        if (spid == Spid) throw new SqlError(6104, "Cannot use KILL to kill your own process.");
+        if (!All.TryRemove(spid, out var s)) throw new SqlError(6106, $"Process ID {spid} is not an active process ID.");
+        s.T.Kill();
+    }
 
     // ---------- databases ----------
     public static string DbFile(string name) => Path.Combine(Program.DataDir, name + ".sqlite");
@@ -43,7 +49,7 @@ public class Session
     {
         var c = new SqliteConnection(new SqliteConnectionStringBuilder { DataSource = file, Pooling = false, DefaultTimeout = 30 }.ToString());
         c.Open();
-        using (var cmd = c.CreateCommand()) { cmd.CommandText = "PRAGMA journal_mode=WAL; PRAGMA busy_timeout=30000; CREATE TABLE IF NOT EXISTS __objects(name TEXT COLLATE NOCASE PRIMARY KEY, type TEXT, definition TEXT);"; cmd.ExecuteNonQuery(); }
+        using (var cmd = c.CreateCommand()) { cmd.CommandText = "PRAGMA journal_mode=WAL; PRAGMA synchronous=NORMAL; PRAGMA busy_timeout=30000; CREATE TABLE IF NOT EXISTS __objects(name TEXT COLLATE NOCASE PRIMARY KEY, type TEXT, definition TEXT);"; cmd.ExecuteNonQuery(); }
         Fn.Register(c, null);
         if (s != null) c.CreateFunction("tsql_udf", (object[] a) => s.CallUdf((string)a[0], a.Skip(1).ToArray()), false);
         return c;
@@ -142,7 +148,14 @@ public class Session
     }
     Flow RunList(IEnumerable<TSqlStatement> list)
     {
-        foreach (var s in list) { var f = Exec(s); if (f != Flow.Next) return f; }
+        foreach (var s in list)
+        {
+            Flow f;
+            try { f = Exec(s); }
+            catch (SqlError e) when (tryDepth == 0 && e.Number is 2627 or 2601 or 515 or 547 or 8152 or 3701 or 2714 or 1801)
+            { T.Error(e); T.Done(frame.InProc ? (byte)0xFF : (byte)0xFD, 0x03, 0, 0); continue; }
+            if (f != Flow.Next) return f;
+        }
         return Flow.Next;
     }
     public object VarValue(string name) => frame.Vars.TryGetValue(name, out var v) ? v.val : null;
@@ -244,7 +257,7 @@ public class Session
             case "time" when Ok(v => Fn.ToTime(v)): return new() { Tok = 0x29 };
             case "varbinary" or "binary" or "image" or "timestamp" or "blob": return new() { Tok = 0xA5, Plp = true };
             case "char" or "varchar" or "nchar" or "nvarchar" or "text" or "ntext" or "sysname" or "uniqueidentifier" or "xml":
-                return TdsType.NVarChar(m.Groups[2].Value == "max" || b.EndsWith("text") || b == "xml" || vals.Any(v => Fn.ToStr(v).Length > 4000));
+                return TdsType.NVarChar(m.Groups[2].Value is "max" or "2147483647" || b.EndsWith("text") || b == "xml" || vals.Any(v => Fn.ToStr(v).Length > 4000));
         }
         if (vals.Count > 0 && vals.All(v => v is long)) return Int();
         if (vals.Count > 0 && vals.All(v => v is long or double)) return new() { Tok = 0x6D, Len = 8 };
@@ -292,7 +305,8 @@ public class Session
                     SetVar(sv.Variable.Name, v); break;
                 }
             case PredicateSetStatement ps: if ((ps.Options & SetOptions.NoCount) != 0) noCount = ps.IsOn; break;
-            case SetCommandStatement or SetOnOffStatement or SetRowCountStatement or SetIdentityInsertStatement or SetTransactionIsolationLevelStatement or KillStatement or AlterDatabaseStatement or CreateIndexStatement or DropIndexStatement or WaitForStatement or CheckpointStatement or CreateStatisticsStatement or UpdateStatisticsStatement or AlterIndexStatement: break;
+            case KillStatement k: Kill(Convert.ToInt32(Fn.ToNumber(Eval(k.Parameter)))); break;
+            case SetCommandStatement or SetOnOffStatement or SetRowCountStatement or SetIdentityInsertStatement or SetTransactionIsolationLevelStatement or AlterDatabaseStatement or CreateIndexStatement or DropIndexStatement or WaitForStatement or CheckpointStatement or CreateStatisticsStatement or UpdateStatisticsStatement or AlterIndexStatement: break;
             case IfStatement ifs: return Test(ifs.Predicate) ? Exec(ifs.ThenStatement) : ifs.ElseStatement != null ? Exec(ifs.ElseStatement) : Flow.Next;
             case WhileStatement w:
                 for (int n = 0; Test(w.Predicate); n++)
@@ -307,8 +321,12 @@ public class Session
             case BeginEndBlockStatement be: return RunList(be.StatementList.Statements);
             case ReturnStatement r: frame.Ret = r.Expression != null ? Eval(r.Expression) : null; return Flow.Return;
             case TryCatchStatement tc:
-                try { return RunList(tc.TryStatements.Statements); }
-                catch (SqlError e) { LastError = e; return RunList(tc.CatchStatements.Statements); }
+                {
+                    Flow r = Flow.Next; SqlError err = null; tryDepth++;
+                    try { r = RunList(tc.TryStatements.Statements); } catch (SqlError e) { err = e; } finally { tryDepth--; }
+                    if (err != null) { LastError = err; r = RunList(tc.CatchStatements.Statements); }
+                    return r;
+                }
             case PrintStatement p: T.Error(new SqlError(0, Fn.ToStr(Eval(p.Expression)) ?? "", 0), true); break;
             case RaiseErrorStatement re:
                 {
@@ -521,7 +539,7 @@ public class Session
     {
         var sb = new StringBuilder(Tr.Q(c.ColumnIdentifier.Value));
         if (c.ComputedColumnExpression != null) return sb + " AS (" + new Tr(this).E(c.ComputedColumnExpression) + ")";
-        var type = c.DataType != null ? Tr.TypeText(c.DataType) : "sql_variant";
+        var type = Regex.Replace(c.DataType != null ? Tr.TypeText(c.DataType) : "sql_variant", @"\(\s*max\s*\)", "(2147483647)", RegexOptions.IgnoreCase);
         if (c.IdentityOptions != null && !alter) return sb + " INTEGER PRIMARY KEY AUTOINCREMENT";
         sb.Append(' ').Append(type);
         foreach (var k in c.Constraints)

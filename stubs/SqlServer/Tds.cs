@@ -194,12 +194,13 @@ public class SqlError : Exception
 /// <summary>One client connection: reads TDS messages, answers with token streams.</summary>
 public class TdsConnection
 {
-    readonly NetworkStream ns;
+    readonly NetworkStream ns; readonly TcpClient client;
     int packetSize = 4096;
     public readonly MemoryStream Out = new();
     public readonly BinaryWriter W;
     Session session;
-    public TdsConnection(TcpClient c) { ns = c.GetStream(); W = new BinaryWriter(Out, Encoding.Unicode); }
+    public void Kill() { try { client.Close(); } catch { } }
+    public TdsConnection(TcpClient c) { client = c; c.NoDelay = true; ns = c.GetStream(); W = new BinaryWriter(Out, Encoding.Unicode); }
 
     (byte type, byte status, byte[] data) ReadMessage()
     {
@@ -226,14 +227,15 @@ public class TdsConnection
     public void Flush()
     {
         var data = Out.ToArray(); Out.SetLength(0);
-        int max = packetSize - 8, o = 0; byte id = 1;
+        int max = packetSize - 8, o = 0; byte id = 1; var all = new MemoryStream();
         do
         {
             int n = Math.Min(max, data.Length - o);
             bool last = o + n >= data.Length;
             var h = new byte[] { 4, (byte)(last ? 1 : 0), (byte)((n + 8) >> 8), (byte)(n + 8), 0, 0, id++, 0 };
-            ns.Write(h); ns.Write(data, o, n); o += n;
+            all.Write(h); all.Write(data, o, n); o += n;
         } while (o < data.Length);
+        ns.Write(all.GetBuffer(), 0, (int)all.Length);
     }
 
     public void Run()

@@ -106,7 +106,7 @@ public class Tr
             case NamedTableReference n: return ObjName(n.SchemaObject) + (n.Alias != null ? " AS " + Q(n.Alias.Value) : S.IsSystem(n.SchemaObject) ? " AS " + Q(n.SchemaObject.BaseIdentifier.Value) : "");
             case QualifiedJoin j:
                 string jt = j.QualifiedJoinType switch { QualifiedJoinType.LeftOuter => "LEFT JOIN", QualifiedJoinType.RightOuter => "RIGHT JOIN", QualifiedJoinType.FullOuter => "FULL JOIN", _ => "JOIN" };
-                return Table(j.FirstTableReference) + " " + jt + " " + Table(j.SecondTableReference) + " ON " + B(j.SearchCondition);
+                return Table(j.FirstTableReference) + " " + jt + " " + (j.SecondTableReference is JoinTableReference ? "(" + Table(j.SecondTableReference) + ")" : Table(j.SecondTableReference)) + " ON " + B(j.SearchCondition);
             case UnqualifiedJoin u: return Table(u.FirstTableReference) + (u.UnqualifiedJoinType == UnqualifiedJoinType.CrossJoin ? " CROSS JOIN " : u.UnqualifiedJoinType == UnqualifiedJoinType.OuterApply ? " LEFT JOIN " : " JOIN ") + Table(u.SecondTableReference) + (u.UnqualifiedJoinType == UnqualifiedJoinType.OuterApply ? " ON 1" : "");
             case QueryDerivedTable d: return "(" + Query(d.QueryExpression) + ")" + Alias(d);
             case JoinParenthesisTableReference p: return "(" + Table(p.Join) + ")";
@@ -215,7 +215,7 @@ public class Tr
             return $"tsql_udf({Lit(f.FunctionName.Value)}{string.Concat(ps.Select(p => ", " + E(p)))})";
         }
         if (f.CallTarget is ExpressionCallTarget ect && name == "VALUE") return E(ect.Expression);
-        string Part() => Lit(((ColumnReferenceExpression)ps[0]).MultiPartIdentifier.Identifiers[0].Value);
+        string Part() => Lit(ps[0] is ColumnReferenceExpression pc ? pc.MultiPartIdentifier.Identifiers[0].Value : ps[0] is Literal pl ? pl.Value : "day");
         string over = f.OverClause == null ? "" : " OVER (" + (f.OverClause.Partitions.Count > 0 ? "PARTITION BY " + L(f.OverClause.Partitions) + " " : "")
             + (f.OverClause.OrderByClause != null ? "ORDER BY " + L(f.OverClause.OrderByClause.OrderByElements) : "") + ")";
         string args = (f.UniqueRowFilter == UniqueRowFilter.Distinct ? "DISTINCT " : "") + L(ps);
