@@ -1,0 +1,3511 @@
+-- Script Resturant.sql: the program's database schema, run by the first-run wizard (frm_DbName)
+-- after "Create database". BranchsData.ExecuteQuery splits this file on the batch separator
+-- word (upper case, anywhere in the text, so it is written nowhere else, not even in a comment)
+-- and runs every piece as its own batch inside the new database. Tables, views, functions and
+-- procedures are written from the code that uses them; the rows at the end are the ones the
+-- program expects to find in a new database.
+
+CREATE TABLE [dbo].[Acc_AccountDetail] (
+    [AccountChartID] nvarchar(max) NULL,
+    [AccountCust] bit NULL DEFAULT 0,
+    [AccountDetaiAge] int NULL DEFAULT 0,
+    [AccountDetaiBalance] float NULL DEFAULT 0,
+    [AccountDetaiBalanceCurrency] float NULL DEFAULT 0,
+    [AccountDetaiConvertor] float NULL DEFAULT 0,
+    [AccountDetailBudget] float NULL DEFAULT 0,
+    [AccountDetailExp] bit NULL DEFAULT 0,
+    [AccountDetailID] nvarchar(450) NULL,
+    [AccountDetailNameAr] nvarchar(200) NULL,
+    [AccountDetailNameEn] nvarchar(200) NULL,
+    [AccountDetaiNotes] nvarchar(200) NULL,
+    [AccountDetaiSalesMan] int NULL DEFAULT 0,
+    [AccountTypeCust] int NULL DEFAULT 0,
+    [AccountTypeID] int NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 0,
+    [BudgetIncome] int NULL DEFAULT 0,
+    [CommBrandDate] datetime NULL,
+    [CommNameDate] datetime NULL,
+    [CompanyID] int NULL DEFAULT 0,
+    [CompanyType] int NULL DEFAULT 0,
+    [CostCenterID] int NULL DEFAULT 0,
+    [CurrencyID] int NULL DEFAULT 0,
+    [Cust_Addres] nvarchar(200) NULL,
+    [Cust_Max] float NULL DEFAULT 0,
+    [Cust_Max_ok] bit NULL DEFAULT 0,
+    [Cust_Tel] nvarchar(50) NULL,
+    [dateCRno] datetime NULL,
+    [DeptOrCredit] int NULL DEFAULT 0,
+    [DisableAccount] bit NULL DEFAULT 0,
+    [Email] nvarchar(max) NULL,
+    [Fax] nvarchar(max) NULL,
+    [ISCheck] bit NULL DEFAULT 0,
+    [IsReceivable] bit NULL DEFAULT 0,
+    [Phone2] nvarchar(max) NULL,
+    [RegionID] int NULL DEFAULT 0,
+    [RegistrationDate] datetime NULL,
+    [TypeAccount] bit NULL DEFAULT 0,
+    [AccountDetailMaxID] nvarchar(4) NULL,
+    [AccountType] nvarchar(max) NULL,
+    [Cust_Box] nvarchar(50) NULL,
+    [CRno] nvarchar(max) NULL,
+    [BuildingNationalID] nvarchar(max) NULL,
+    [ResponsiblePerson] nvarchar(max) NULL,
+    [CommName] nvarchar(max) NULL,
+    [CommBrand] nvarchar(max) NULL,
+    [CompanyTaxNumber] nvarchar(max) NULL,
+    [Cust_PostalCode] nvarchar(50) NULL,
+    [Cust_Website] nvarchar(200) NULL
+);
+GO
+CREATE TABLE [dbo].[Acc_Gen_SettingAccount] (
+    [ID] int NULL DEFAULT 0,
+    [accountNo] nvarchar(450) NULL,
+    [TypeAccount] int NULL DEFAULT 0,
+    [CompanyID] int NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[Acc_Gen_SettingVoucher] (
+    [ID] int NULL DEFAULT 0,
+    [VoucherNo] int NULL DEFAULT 0,
+    [TypeVoucher] int NULL DEFAULT 0,
+    [CompanyID] int NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[Acc_Tran_day] (
+    [AccountDetailNO] nvarchar(max) NULL,
+    [BranchID] int NULL DEFAULT 0,
+    [C_Credit] float NULL DEFAULT 0,
+    [C_Debt] float NULL DEFAULT 0,
+    [CConverter] float NULL DEFAULT 0,
+    [cname] nvarchar(100) NULL,
+    [CompanyID] int NULL DEFAULT 0,
+    [CostCenter] int NULL DEFAULT 0,
+    [Credit] float NULL DEFAULT 0,
+    [CurrancyID] int NULL DEFAULT 0,
+    [Debt] float NULL DEFAULT 0,
+    [First] bit NULL DEFAULT 0,
+    [Fix] smallint NULL DEFAULT 0,
+    [FixMonth] int NULL DEFAULT 0,
+    [Fname1] nvarchar(200) NULL,
+    [Fname2] nvarchar(200) NULL,
+    [last] bit NULL DEFAULT 0,
+    [Month] int NULL DEFAULT 0,
+    [SalesMan] int NULL DEFAULT 0,
+    [Subject] nvarchar(max) NULL,
+    [TranNumber] float NULL DEFAULT 0,
+    [TranStatusID] int NULL DEFAULT 0,
+    [TranType] int NULL DEFAULT 0,
+    [UserName] nvarchar(200) NULL,
+    [UserTypeID] int NULL DEFAULT 0,
+    [Vo_date] date NULL,
+    [Vo_no] int NULL DEFAULT 0,
+    [VoutcherTypeNo] int NULL DEFAULT 0,
+    [Year] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[Acc_VoutcherType] (
+    [AccountCredit] float NULL DEFAULT 0,
+    [AccountDept] nvarchar(255) NULL,
+    [BranchID] int NULL DEFAULT 0,
+    [CompanyID] int NULL DEFAULT 0,
+    [VoutcherTypeChartID] int NULL DEFAULT 0,
+    [VoutcherTypeID] int NULL DEFAULT 0,
+    [VoutcherTypeNameAr] nvarchar(255) NULL,
+    [VoutcherTypeNameEn] nvarchar(255) NULL,
+    [VoutcherTypes] nvarchar(255) NULL
+);
+GO
+CREATE TABLE [dbo].[AccountDetail] (
+    [AccountCust] bit NULL DEFAULT 0,
+    [AccountDetaiAge] int NULL DEFAULT 0,
+    [AccountDetaiBalance] float NULL DEFAULT 0,
+    [AccountDetaiBalanceCurrency] float NULL DEFAULT 0,
+    [AccountDetaiConvertor] float NULL DEFAULT 0,
+    [AccountDetailBudget] float NULL DEFAULT 0,
+    [AccountDetailExp] bit NULL DEFAULT 0,
+    [AccountDetailID] nvarchar(450) NULL,
+    [AccountDetaiSalesMan] int NULL DEFAULT 0,
+    [AccountTypeCust] int NULL DEFAULT 0,
+    [AccountTypeID] int NULL DEFAULT 0,
+    [BudgetIncome] int NULL DEFAULT 0,
+    [CommBrandDate] datetime NULL,
+    [CommNameDate] datetime NULL,
+    [CompanyType] int NULL DEFAULT 0,
+    [CostCenterID] int NULL DEFAULT 0,
+    [CurrencyID] int NULL DEFAULT 0,
+    [Cust_Max] float NULL DEFAULT 0,
+    [Cust_Max_ok] bit NULL DEFAULT 0,
+    [dateCRno] datetime NULL,
+    [DeptOrCredit] int NULL DEFAULT 0,
+    [DisableAccount] bit NULL DEFAULT 0,
+    [ISCheck] bit NULL DEFAULT 0,
+    [IsReceivable] bit NULL DEFAULT 0,
+    [RegionID] int NULL DEFAULT 0,
+    [RegistrationDate] datetime NULL,
+    [TypeAccount] bit NULL DEFAULT 0,
+    [AccountDetailMaxID] nvarchar(4) NULL,
+    [AccountChartID] nvarchar(max) NULL,
+    [AccountDetailNameEn] nvarchar(200) NULL,
+    [AccountDetailNameAr] nvarchar(200) NULL,
+    [AccountType] nvarchar(max) NULL,
+    [AccountDetaiNotes] nvarchar(200) NULL,
+    [Cust_Tel] nvarchar(50) NULL,
+    [Cust_Box] nvarchar(50) NULL,
+    [Cust_Addres] nvarchar(200) NULL,
+    [CRno] nvarchar(max) NULL,
+    [BuildingNationalID] nvarchar(max) NULL,
+    [ResponsiblePerson] nvarchar(max) NULL,
+    [Phone2] nvarchar(max) NULL,
+    [Fax] nvarchar(max) NULL,
+    [Email] nvarchar(max) NULL,
+    [CommName] nvarchar(max) NULL,
+    [CommBrand] nvarchar(max) NULL,
+    [CompanyTaxNumber] nvarchar(max) NULL,
+    [Cust_PostalCode] nvarchar(50) NULL,
+    [Cust_Website] nvarchar(200) NULL
+);
+GO
+CREATE TABLE [dbo].[AccountIntegration] (
+    [BoxAccount] int NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 0,
+    [CompanyID] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [PurchasesAccount] int NULL DEFAULT 0,
+    [ReturnPurchasesAccount] int NULL DEFAULT 0,
+    [ReturnSalesAccount] int NULL DEFAULT 0,
+    [SalesAccount] int NULL DEFAULT 0,
+    [TaxAccount] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[ActionAccount] (
+    [BranchID] int NULL DEFAULT 0,
+    [CompanyID] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [Total] float NULL DEFAULT 0,
+    [Vo_Date] datetime NULL,
+    [Vo_no] int NULL DEFAULT 0,
+    [vo_Type] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[ActionDate] (
+    [Auto_Id] int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [BranchID] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [ThisDate] datetime NULL,
+    [ThisNumber] int NULL DEFAULT 0,
+    [ThisNumber2] nvarchar(255) NULL,
+    [ThisString] nvarchar(255) NULL
+);
+GO
+CREATE TABLE [dbo].[ActionUser] (
+    [BranchID] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [INumber] float NULL DEFAULT 0,
+    [INumber2] float NULL DEFAULT 0,
+    [INumber3] nvarchar(255) NULL,
+    [INumber4] float NULL DEFAULT 0,
+    [IString] nvarchar(255) NULL
+);
+GO
+CREATE TABLE [dbo].[Additional_Barcode] (
+    [additional_barcode] nvarchar(255) NULL,
+    [BranchID] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [main_barcode] nvarchar(255) NULL
+);
+GO
+CREATE TABLE [dbo].[AlternativeBarcode] (
+    [AlternativeBarcode] nvarchar(255) NULL,
+    [BranchID] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [ItemBarcode] nvarchar(255) NULL
+);
+GO
+CREATE TABLE [dbo].[Altratv_item_of_prodact] (
+    [Barcod_Altrat] nvarchar(255) NULL,
+    [BranchID] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [P_Barcod] nvarchar(255) NULL,
+    [Quntity] float NULL DEFAULT 0,
+    [Sub_Cat_ID] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[AuthorityToUseTheProgram] (
+    [ActivationCode] nvarchar(255) NULL,
+    [LastWorktDateCode] nvarchar(255) NULL,
+    [Point_Number] int NULL DEFAULT 0,
+    [RemittanceCode] nvarchar(255) NULL,
+    [StartDateCode] nvarchar(255) NULL
+);
+GO
+CREATE TABLE [dbo].[BankBranches] (
+    [Bank_Branch_AName] nvarchar(255) NULL,
+    [Bank_Branch_EName] nvarchar(255) NULL,
+    [Bank_Branch_ID] int NULL DEFAULT 0,
+    [Bank_No] int NULL DEFAULT 0,
+    [BankAcc] nvarchar(255) NULL,
+    [Bank_Branch_Address] nvarchar(255) NULL,
+    [Bank_Branch_Tel] nvarchar(255) NULL,
+    [Bank_Branch_Fax] nvarchar(255) NULL
+);
+GO
+CREATE TABLE [dbo].[Banks] (
+    [Bank_AName] nvarchar(255) NULL,
+    [Bank_EName] nvarchar(255) NULL,
+    [Bank_ID] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[BeginCash] (
+    [CashValue] float NULL DEFAULT 0,
+    [OnDate] datetime NULL,
+    [POSNo] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[BranchesCS] (
+    [ID] int NULL DEFAULT 0,
+    [BranchName] nvarchar(255) NULL,
+    [CS] nvarchar(max) NULL
+);
+GO
+CREATE TABLE [dbo].[Branchs] (
+    [AdmainPoint] int NULL DEFAULT 0,
+    [AlterNativePoint] int NULL DEFAULT 0,
+    [BranchNameAr] nvarchar(255) NULL,
+    [BranchNameEn] nvarchar(255) NULL,
+    [BranchNo] int NULL DEFAULT 0,
+    [BranchNote] nvarchar(255) NULL,
+    [BranchType] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [CompNote] nvarchar(255) NULL,
+    [DBName] nvarchar(255) NULL,
+    [IPAdress] nvarchar(255) NULL,
+    [IsConnected] bit NULL DEFAULT 0,
+    [LocalBranch] int NULL DEFAULT 0,
+    [Pass] nvarchar(255) NULL,
+    [PurchasesStore] int NULL DEFAULT 0,
+    [SalesStore] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[CarDetails] (
+    [Barcod] nvarchar(255) NULL,
+    [BarcodName] nvarchar(255) NULL,
+    [CarNo] nvarchar(255) NULL,
+    [CarTypeNo] int NULL DEFAULT 0,
+    [Note] nvarchar(255) NULL,
+    [Price] float NULL DEFAULT 0,
+    [Qty] float NULL DEFAULT 0,
+    [Total] float NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[CardsSettings] (
+    [AccountID] nvarchar(255) NULL,
+    [SecretKey] nvarchar(255) NULL,
+    [mode] nvarchar(50) NULL,
+    [BankID] int NULL DEFAULT 0,
+    [ZipCode] int NULL DEFAULT 0,
+    [TamplateForm] int NULL DEFAULT 0,
+    [FtpURL] nvarchar(255) NULL,
+    [FtpUserName] nvarchar(255) NULL,
+    [FtpPwd] nvarchar(255) NULL,
+    [Comp_ID] int NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 0,
+    [PathTransfer] nvarchar(255) NULL
+);
+GO
+CREATE TABLE [dbo].[CardsTransaction] (
+    [ID] int NULL DEFAULT 0,
+    [response] int NULL DEFAULT 0,
+    [responsetext] nvarchar(255) NULL,
+    [authcode] int NULL DEFAULT 0,
+    [transactionid] bigint NULL DEFAULT 0,
+    [avsresponse] nvarchar(255) NULL,
+    [cvvresponse] nvarchar(255) NULL,
+    [orderid] int NULL DEFAULT 0,
+    [type] nvarchar(50) NULL,
+    [response_code] int NULL DEFAULT 0,
+    [Register] int NULL DEFAULT 0,
+    [MerchantID] nvarchar(255) NULL,
+    [TerminalID] nvarchar(255) NULL,
+    [Account] nvarchar(255) NULL,
+    [CardType] int NULL DEFAULT 0,
+    [TranDatSource] nvarchar(255) NULL,
+    [CardHolder] nvarchar(255) NULL,
+    [ApprovalCode] int NULL DEFAULT 0,
+    [AppLabel] nvarchar(255) NULL,
+    [EntryMethod] nvarchar(255) NULL,
+    [TotalAmount] decimal(18,3) NULL DEFAULT 0,
+    [AuthMode] nvarchar(255) NULL,
+    [AID] nvarchar(255) NULL,
+    [TVR] nvarchar(255) NULL,
+    [IAD] nvarchar(255) NULL,
+    [TSI] int NULL DEFAULT 0,
+    [ARC] int NULL DEFAULT 0,
+    [Signature] nvarchar(max) NULL,
+    [Zip] int NULL DEFAULT 0,
+    [cvv] int NULL DEFAULT 0,
+    [BillingAdress] nvarchar(255) NULL
+);
+GO
+CREATE TABLE [dbo].[CarHearder] (
+    [CarColor] nvarchar(255) NULL,
+    [CarNo] nvarchar(255) NULL,
+    [CarProgressOfEngine] nvarchar(255) NULL,
+    [CarType] int NULL DEFAULT 0,
+    [CarYear] int NULL DEFAULT 0,
+    [Cust] int NULL DEFAULT 0,
+    [Note] nvarchar(255) NULL
+);
+GO
+CREATE TABLE [dbo].[CashDrawe_Action] (
+    [Action_Time] datetime NULL,
+    [ID] int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [User_ID] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[Combo] (
+    [Combo_Id] int NULL DEFAULT 0,
+    [Combo_ImageURL] nvarchar(255) NULL,
+    [Combo_Item_ID] int NULL DEFAULT 0,
+    [Combo_Name_A] nvarchar(255) NULL,
+    [Combo_Name_E] nvarchar(255) NULL,
+    [Combo_Period_H_Frome] datetime NULL,
+    [Combo_Period_H_To] datetime NULL,
+    [Combo_Period_M_Frome] datetime NULL,
+    [Combo_Period_M_To] datetime NULL,
+    [Effective] bit NULL DEFAULT 0,
+    [isFamilyCombo] bit NULL DEFAULT 0,
+    [Show_Combo] bit NULL DEFAULT 0,
+    [Sub_Cat_ID] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[Combo_Items] (
+    [Combo_ID] int NULL DEFAULT 0,
+    [Combo_Item_ID] int NULL DEFAULT 0,
+    [Qty] float NULL DEFAULT 0,
+    [RowIndex] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[Company_Informations] (
+    [BranchNote] nvarchar(255) NULL,
+    [Comp_Address] nvarchar(255) NULL,
+    [Comp_AName] nvarchar(255) NULL,
+    [Comp_Email] nvarchar(255) NULL,
+    [Comp_EName] nvarchar(255) NULL,
+    [Comp_Fax] nvarchar(255) NULL,
+    [Comp_ID] int NULL DEFAULT 0,
+    [Comp_Logo] varbinary(max) NULL,
+    [Comp_Logos] varbinary(max) NULL,
+    [Comp_Phone] nvarchar(255) NULL,
+    [Comp_ShortName] nvarchar(255) NULL,
+    [Comp_UnderTax] bit NULL DEFAULT 0,
+    [Comp_Website] nvarchar(255) NULL,
+    [CompanyNote] nvarchar(255) NULL,
+    [ExpirationMaintenanceDate] datetime NULL,
+    [IncomeSourceSequence] nvarchar(255) NULL,
+    [Report_Footer] nvarchar(255) NULL,
+    [Report_Header] nvarchar(255) NULL,
+    [Service_Percent] float NULL DEFAULT 0,
+    [Start_WorkDate] datetime NULL,
+    [Tax_Date] datetime NULL,
+    [Tax_Number] nvarchar(255) NULL,
+    [CompID] int NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[CompanyAcc] (
+    [Address] nvarchar(255) NULL,
+    [BranchID] int NULL DEFAULT 0,
+    [CompanyID] int NULL DEFAULT 0,
+    [CompanyNameAr] nvarchar(255) NULL,
+    [CompanyNameEn] nvarchar(255) NULL,
+    [CompID] int NULL DEFAULT 0,
+    [Note] nvarchar(255) NULL,
+    [PerCompany] float NULL DEFAULT 0,
+    [PerMyCompany] float NULL DEFAULT 0,
+    [Phone] nvarchar(255) NULL,
+    [POX] nvarchar(255) NULL
+);
+GO
+CREATE TABLE [dbo].[Country] (
+    [BranchID] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [Country_Ename] nvarchar(255) NULL,
+    [Country_ID] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[Credit_Authorize] (
+    [ApiLoginID] nvarchar(255) NULL,
+    [CommissionValue] decimal(18,3) NULL DEFAULT 0,
+    [DeducationCommission] smallint NULL DEFAULT 0,
+    [IsActive] bit NULL DEFAULT 0,
+    [PaymentID] smallint NULL DEFAULT 0,
+    [Process_ID] smallint NULL DEFAULT 0,
+    [TransactionKey] nvarchar(255) NULL
+);
+GO
+CREATE TABLE [dbo].[CurrencySetting] (
+    [Arabic1199CurrencyName] nvarchar(255) NULL,
+    [Arabic1199CurrencyPartName] nvarchar(255) NULL,
+    [Arabic1CurrencyName] nvarchar(255) NULL,
+    [Arabic1CurrencyPartName] nvarchar(255) NULL,
+    [Arabic2CurrencyName] nvarchar(255) NULL,
+    [Arabic2CurrencyPartName] nvarchar(255) NULL,
+    [Arabic310CurrencyName] nvarchar(255) NULL,
+    [Arabic310CurrencyPartName] nvarchar(255) NULL,
+    [CurrencyCode] nvarchar(255) NULL,
+    [CurrencyID] int NULL DEFAULT 0,
+    [EnglishCurrencyName] nvarchar(255) NULL,
+    [EnglishCurrencyPartName] nvarchar(255) NULL,
+    [EnglishPluralCurrencyName] nvarchar(255) NULL,
+    [EnglishPluralCurrencyPartName] nvarchar(255) NULL,
+    [IsCurrencyNameFeminine] bit NULL DEFAULT 0,
+    [IsCurrencyPartNameFeminine] bit NULL DEFAULT 0,
+    [PartPrecision] nvarchar(255) NULL
+);
+GO
+CREATE TABLE [dbo].[Cust_Gift] (
+    [BranchID] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [Create_Date] datetime NULL,
+    [Cust_giftValue] decimal(18,3) NULL DEFAULT 0,
+    [Cust_No] int NULL DEFAULT 0,
+    [Cust_TotalInv] decimal(18,3) NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[CustomerCars] (
+    [CarImage] varbinary(max) NULL,
+    [CarOdometer] nvarchar(255) NULL,
+    [CreateDate] datetime NULL,
+    [Cust_CarNumber] int NULL DEFAULT 0,
+    [Cust_ID] int NULL DEFAULT 0,
+    [Note] nvarchar(255) NULL,
+    [CompID] int NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[CustomerInfo] (
+    [branch_id] nvarchar(255) NULL,
+    [Comp_AName] nvarchar(255) NULL,
+    [Comp_EName] nvarchar(255) NULL,
+    [Comp_Phone] nvarchar(255) NULL,
+    [ID] int NULL DEFAULT 0,
+    [Outlet_ID] nvarchar(255) NULL,
+    [Start_WorkDate] datetime NULL,
+    [Tax_Date] datetime NULL,
+    [ExpirationMaintenanceDate] datetime NULL,
+    [Comp_Address] nvarchar(255) NULL,
+    [Comp_Email] nvarchar(255) NULL,
+    [Comp_UnderTax] bit NULL DEFAULT 0,
+    [StartDateCode] nvarchar(255) NULL,
+    [LastWorktDateCode] nvarchar(255) NULL,
+    [ActivationCode] nvarchar(255) NULL,
+    [RemittanceCode] nvarchar(255) NULL,
+    [Tax_Number] nvarchar(255) NULL,
+    [trans_date] datetime NULL,
+    [receipt_number] int NULL DEFAULT 0,
+    [cnt] int NULL DEFAULT 0,
+    [ClientVersion] nvarchar(50) NULL
+);
+GO
+CREATE TABLE [dbo].[Customers] (
+    [ApiVendor_id] int NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 0,
+    [BranchIDCallCenter] int NULL DEFAULT 0,
+    [CityID] int NULL DEFAULT 0,
+    [Client_Identifier_ID] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [Contact_Email] nvarchar(255) NULL,
+    [Contact_Mobile] nvarchar(255) NULL,
+    [Contact_Person] nvarchar(255) NULL,
+    [Contact_SSN] nvarchar(255) NULL,
+    [country_ID] int NULL DEFAULT 0,
+    [Cust_Address] nvarchar(255) NULL,
+    [Cust_Email] nvarchar(255) NULL,
+    [Cust_Fax] nvarchar(255) NULL,
+    [Cust_Grp_No] int NULL DEFAULT 0,
+    [Cust_ID] int NULL DEFAULT 0,
+    [Cust_Max] nvarchar(255) NULL,
+    [Cust_Name] nvarchar(255) NULL,
+    [Cust_Pay_Type] int NULL DEFAULT 0,
+    [Cust_Phone] nvarchar(255) NULL,
+    [Cust_SSN] nvarchar(255) NULL,
+    [Cust_Status_No] int NULL DEFAULT 0,
+    [CVV2] nvarchar(255) NULL,
+    [Discount] float NULL DEFAULT 0,
+    [EndDate] datetime NULL,
+    [ExpirationCard] nvarchar(255) NULL,
+    [NeedStamp] nvarchar(255) NULL,
+    [Notes] nvarchar(255) NULL,
+    [Phone2] nvarchar(255) NULL,
+    [PointsCard] nvarchar(255) NULL,
+    [PriceType] float NULL DEFAULT 0,
+    [RegionID] int NULL DEFAULT 0,
+    [Register_Date] datetime NULL,
+    [StartDate] datetime NULL,
+    [TaxType] int NULL DEFAULT 0,
+    [ZIP_ID] int NULL DEFAULT 0,
+    [IsActive] bit NULL DEFAULT 0,
+    [Cust_Points] float NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[Customers_Tree] (
+    [BranchID] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [Node_ID] nvarchar(50) NULL
+);
+GO
+CREATE TABLE [dbo].[CustomerService] (
+    [BranchId] nvarchar(255) NULL,
+    [MaintanceCost] float NULL DEFAULT 0,
+    [MaintanceState] nvarchar(255) NULL,
+    [OutLetId] nvarchar(255) NULL,
+    [WithMaintance] bit NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[CustomersGroups] (
+    [ApiVendor_id] int NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 0,
+    [BranchIDCallCenter] nvarchar(255) NULL,
+    [CityID] int NULL DEFAULT 0,
+    [Client_Identifier_ID] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [Contact_Email] nvarchar(255) NULL,
+    [Contact_Mobile] nvarchar(255) NULL,
+    [Contact_Person] nvarchar(255) NULL,
+    [Contact_SSN] nvarchar(255) NULL,
+    [country_ID] int NULL DEFAULT 0,
+    [Cust_Address] nvarchar(255) NULL,
+    [Cust_Email] nvarchar(255) NULL,
+    [Cust_Fax] nvarchar(255) NULL,
+    [Cust_Group_Discount] float NULL DEFAULT 0,
+    [Cust_Group_ID] int NULL DEFAULT 0,
+    [Cust_Group_Name] nvarchar(255) NULL,
+    [Cust_Group_NameEng] nvarchar(255) NULL,
+    [Cust_Group_Status] int NULL DEFAULT 0,
+    [Cust_Grp_No] int NULL DEFAULT 0,
+    [Cust_ID] int NULL DEFAULT 0,
+    [Cust_Max] nvarchar(255) NULL,
+    [Cust_Name] nvarchar(255) NULL,
+    [Cust_Pay_Type] int NULL DEFAULT 0,
+    [Cust_Phone] nvarchar(255) NULL,
+    [Cust_SSN] nvarchar(255) NULL,
+    [Cust_Status_No] int NULL DEFAULT 0,
+    [CVV2] nvarchar(255) NULL,
+    [Discount] float NULL DEFAULT 0,
+    [EndDate] datetime NULL,
+    [ExpirationCard] nvarchar(255) NULL,
+    [IsSyriaCust] bit NULL DEFAULT 0,
+    [NeedStamp] nvarchar(255) NULL,
+    [Notes] nvarchar(255) NULL,
+    [Phone2] nvarchar(255) NULL,
+    [PointsCard] nvarchar(255) NULL,
+    [PriceType] float NULL DEFAULT 0,
+    [RegionID] int NULL DEFAULT 0,
+    [Register_Date] datetime NULL,
+    [StartDate] datetime NULL,
+    [TaxType] int NULL DEFAULT 0,
+    [ZIP_ID] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[CustomersGroups_Status] (
+    [BranchID] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [CustGrp_Status_Desc] nvarchar(255) NULL,
+    [CustGrp_Status_ID] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[CustTree_Settinge] (
+    [All_level] float NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [Cust_ID] int NULL DEFAULT 0,
+    [G_St] int NULL DEFAULT 0,
+    [Level1] float NULL DEFAULT 0,
+    [Level2] float NULL DEFAULT 0,
+    [Level3] float NULL DEFAULT 0,
+    [Level4] float NULL DEFAULT 0,
+    [Level5] float NULL DEFAULT 0,
+    [P_St] int NULL DEFAULT 0,
+    [Up_Tolevel] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[D_Table] (
+    [Hold_Number] int NULL DEFAULT 0,
+    [Hold_Status] int NULL DEFAULT 0,
+    [IsOrder] int NULL DEFAULT 0,
+    [SortedNo] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[DailyWork] (
+    [Breack_In] nvarchar(255) NULL,
+    [Break_Out] nvarchar(255) NULL,
+    [Check_In] nvarchar(255) NULL,
+    [Check_Out] nvarchar(255) NULL,
+    [User_ID] int NULL DEFAULT 0,
+    [User_Name] nvarchar(255) NULL
+);
+GO
+CREATE TABLE [dbo].[DispatchAvailable] (
+    [DriverDate] datetime NULL,
+    [DriverName] nvarchar(255) NULL,
+    [ID] int NULL DEFAULT 0,
+    [NO] int NULL DEFAULT 0,
+    [Status] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[DriverDispatch] (
+    [BranchID] int NULL DEFAULT 0,
+    [Cashier_No] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [CustID] int NULL DEFAULT 0,
+    [CustName] nvarchar(255) NULL,
+    [D_Address] nvarchar(255) NULL,
+    [D_Date] datetime NULL,
+    [D_OutTime] datetime NULL,
+    [D_PhoneNo] nvarchar(255) NULL,
+    [D_Time] datetime NULL,
+    [DriverID] int NULL DEFAULT 0,
+    [DriverName] nvarchar(255) NULL,
+    [ID] int NULL DEFAULT 0,
+    [NetTotal] float NULL DEFAULT 0,
+    [OrderNo] nvarchar(255) NULL,
+    [point_No] int NULL DEFAULT 0,
+    [Status] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[ELTS_Calls_Cacher] (
+    [Call_Date] datetime NULL,
+    [Call_Time] datetime NULL,
+    [Caller_Number] nvarchar(255) NULL,
+    [IS_Answered] int NULL DEFAULT 0,
+    [To_EXT] nvarchar(255) NULL
+);
+GO
+CREATE TABLE [dbo].[Expenses] (
+    [BranchID] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [Exp_Date] datetime NULL,
+    [Exp_ID] int NULL DEFAULT 0,
+    [Exp_Notes] nvarchar(255) NULL,
+    [Exp_Type_No] int NULL DEFAULT 0,
+    [Exp_Value] float NULL DEFAULT 0,
+    [Point_Deducte] bit NULL DEFAULT 0,
+    [Point_ID] int NULL DEFAULT 0,
+    [UserNo] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[Expenses_Types] (
+    [BranchID] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [ExpType_Activate] bit NULL DEFAULT 0,
+    [ExpType_ADesc] nvarchar(255) NULL,
+    [ExpType_EDesc] nvarchar(255) NULL,
+    [ExpType_ID] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[Flavors] (
+    [F_ID] int NULL DEFAULT 0,
+    [P_ID] nvarchar(255) NULL,
+    [F_Layer] int NULL DEFAULT 0,
+    [F_ADesc] nvarchar(255) NULL,
+    [F_EDesc] nvarchar(255) NULL,
+    [F_Cost] float NULL DEFAULT 0,
+    [F_IsActive] bit NULL DEFAULT 0,
+    [F_IsVisible] bit NULL DEFAULT 0,
+    [F_ImagePath] nvarchar(255) NULL,
+    [F_Min_Qnty] int NULL DEFAULT 0,
+    [F_Max_Qnty] int NULL DEFAULT 0,
+    [F_Current_Qnty] int NULL DEFAULT 0,
+    [F_Points] int NULL DEFAULT 0,
+    [F_Price] float NULL DEFAULT 0,
+    [F_ISAnotherItem] bit NULL DEFAULT 0,
+    [F_Barcode] nvarchar(255) NULL,
+    [ShowInPurchases] int NULL DEFAULT 0,
+    [F_TaxPer] float NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 0,
+    [RequiredFlavor] int NULL DEFAULT 0,
+    [MaximumFlavor] int NULL DEFAULT 0,
+    [ExtraLevel] nvarchar(255) NULL
+);
+GO
+CREATE TABLE [dbo].[FTP] (
+    [FTPAddress] nvarchar(255) NULL,
+    [FTPPWD] nvarchar(255) NULL,
+    [FTPTime] datetime NULL,
+    [FTPUserName] nvarchar(255) NULL
+);
+GO
+CREATE TABLE [dbo].[Gift_Voucher] (
+    [BranchID] int NULL DEFAULT 0,
+    [Cashier_Name] nvarchar(255) NULL,
+    [cheque_No] nvarchar(255) NULL,
+    [CompID] int NULL DEFAULT 0,
+    [Create_Date] datetime NULL,
+    [CurrentValue] float NULL DEFAULT 0,
+    [Customer_No] int NULL DEFAULT 0,
+    [Gift_Barcode] nvarchar(255) NULL,
+    [Gift_ID] int NULL DEFAULT 0,
+    [Gift_Value] float NULL DEFAULT 0,
+    [Owner] nvarchar(255) NULL,
+    [Payment_Type_No] int NULL DEFAULT 0,
+    [Phone_No] nvarchar(255) NULL,
+    [PosNo] int NULL DEFAULT 0,
+    [Scan_Path] nvarchar(255) NULL,
+    [TaxFree_No] nvarchar(255) NULL
+);
+GO
+CREATE TABLE [dbo].[GroupBilliards_Table] (
+    [GroupBarcode] nvarchar(255) NULL,
+    [GroupID] int NULL DEFAULT 0,
+    [GroupName] nvarchar(255) NULL,
+    [R_ImageTable] nvarchar(255) NULL,
+    [R_RoomID] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[Hold_Table] (
+    [BranchID] int NULL DEFAULT 0,
+    [BranchNo] int NULL DEFAULT 0,
+    [btnPrintProfoma] int NULL DEFAULT 0,
+    [CasheerNo] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [Cust_CarNumber] int NULL DEFAULT 0,
+    [CustomerID] int NULL DEFAULT 0,
+    [Hold_Number] int NULL DEFAULT 0,
+    [Hold_Status] int NULL DEFAULT 0,
+    [HoldTime] datetime NULL,
+    [PointNo] int NULL DEFAULT 0,
+    [SortedNo] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[InvoiceToTarnsAction] (
+    [DateTrans] datetime NULL,
+    [MaxInvoiceno] int NULL DEFAULT 0,
+    [MaxReturnInvoiceno] int NULL DEFAULT 0,
+    [UserID] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[Language] (
+    [BranchID] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [ID] int NULL DEFAULT 0,
+    [InterfaceLanguage] int NULL DEFAULT 0,
+    [UserID] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[Log] (
+    [Hold] nvarchar(255) NULL,
+    [UserAction] nvarchar(255) NULL,
+    [Barcode] nvarchar(255) NULL,
+    [ADesc] nvarchar(255) NULL,
+    [DateAction] datetime NULL,
+    [OldQty] float NULL DEFAULT 0,
+    [NewQty] float NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[MainCategories] (
+    [Cat_ID] int NULL DEFAULT 0,
+    [Cat_ADesc] nvarchar(255) NULL,
+    [Cat_EDesc] nvarchar(255) NULL,
+    [BranchID] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[Maintanace] (
+    [MaintanaceID] int NULL DEFAULT 0,
+    [MaintanaceState] nvarchar(255) NULL
+);
+GO
+CREATE TABLE [dbo].[MaintenceCost] (
+    [BranchId] nvarchar(255) NULL,
+    [ID] int NULL DEFAULT 0,
+    [OutLetId] nvarchar(255) NULL
+);
+GO
+CREATE TABLE [dbo].[MasterInvoice] (
+    [Branch_No] int NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 0,
+    [BranchNo] int NULL DEFAULT 0,
+    [BrnchID] int NULL DEFAULT 0,
+    [Bypass] bit NULL DEFAULT 0,
+    [Capten_No] int NULL DEFAULT 0,
+    [CardType] tinyint NULL DEFAULT 0,
+    [CarOdometer] float NULL DEFAULT 0,
+    [Cashier_No] int NULL DEFAULT 0,
+    [Cheque_No] nvarchar(50) NULL,
+    [Company_No] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [Cust_CarNumber] nvarchar(15) NULL,
+    [Customer_No] int NULL DEFAULT 0,
+    [Delivery_Man_No] int NULL DEFAULT 0,
+    [Delivery_Status_No] int NULL DEFAULT 0,
+    [Gift_Card_No] nvarchar(50) NULL,
+    [Invoice_No] int NULL DEFAULT 0,
+    [Invoice_Status_No] int NULL DEFAULT 0,
+    [Order_Type_No] int NULL DEFAULT 0,
+    [Paid_Value] float NULL DEFAULT 0,
+    [payment_type_No] int NULL DEFAULT 0,
+    [Payment_Value] float NULL DEFAULT 0,
+    [point_No] int NULL DEFAULT 0,
+    [PointValue] decimal(18,3) NULL DEFAULT 0,
+    [Print_copy] int NULL DEFAULT 0,
+    [QR_Code] varbinary(max) NULL,
+    [ReservationTable_ID] nvarchar(50) NULL,
+    [ReturnToOrderScreen1] bit NULL DEFAULT 0,
+    [ReturnToOrderScreen2] bit NULL DEFAULT 0,
+    [ReturnToOrderScreen3] bit NULL DEFAULT 0,
+    [ReturnToOrderScreen4] bit NULL DEFAULT 0,
+    [ReturnToOrderScreen5] bit NULL DEFAULT 0,
+    [ReturnToOrderScreen6] bit NULL DEFAULT 0,
+    [Sell_Date] date NULL,
+    [Sell_Time] datetime NULL,
+    [Store_No] int NULL DEFAULT 0,
+    [Tax_free_Card_No] nvarchar(50) NULL,
+    [TransctionnID] int NULL DEFAULT 0,
+    [VisitorNo] int NULL DEFAULT 0,
+    [waterID] int NULL DEFAULT 0,
+    [Year] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[MasterInvoiceIntegration] (
+    [Amount] decimal(18,3) NULL DEFAULT 0,
+    [ARC] nvarchar(255) NULL,
+    [Balance] decimal(18,3) NULL DEFAULT 0,
+    [BatchNum] decimal(18,3) NULL DEFAULT 0,
+    [Branch_No] int NULL DEFAULT 0,
+    [CardType] nvarchar(255) NULL,
+    [ClientName] nvarchar(255) NULL,
+    [EntryType] nvarchar(255) NULL,
+    [ExpirationDate] datetime NULL,
+    [Fee] decimal(18,3) NULL DEFAULT 0,
+    [ID] int NULL DEFAULT 0,
+    [Inv_NoIntegration] nvarchar(255) NULL,
+    [Invoice_No] int NULL DEFAULT 0,
+    [message] nvarchar(255) NULL,
+    [PaymentType] nvarchar(255) NULL,
+    [Pos] int NULL DEFAULT 0,
+    [Reference_Id] nvarchar(255) NULL,
+    [ResponseCode] nvarchar(255) NULL,
+    [Signature] nvarchar(255) NULL,
+    [TaxAmount] decimal(18,3) NULL DEFAULT 0,
+    [TipAmount] decimal(18,3) NULL DEFAULT 0,
+    [TotalAmount] decimal(18,3) NULL DEFAULT 0,
+    [TransactionType] nvarchar(255) NULL,
+    [TransDateTime] datetime NULL,
+    [TSI] nvarchar(255) NULL,
+    [TVR] nvarchar(255) NULL
+);
+GO
+CREATE TABLE [dbo].[MasterInvoiceTemp] (
+    [Branch_No] int NULL DEFAULT 0,
+    [Capten_No] int NULL DEFAULT 0,
+    [CardType] nvarchar(255) NULL,
+    [CarOdometer] float NULL DEFAULT 0,
+    [Cashier_No] int NULL DEFAULT 0,
+    [Cheque_No] int NULL DEFAULT 0,
+    [Company_No] int NULL DEFAULT 0,
+    [Cust_CarNumber] nvarchar(255) NULL,
+    [Customer_No] int NULL DEFAULT 0,
+    [Delivery_Man_No] int NULL DEFAULT 0,
+    [Delivery_Status_No] int NULL DEFAULT 0,
+    [Gift_Card_No] nvarchar(255) NULL,
+    [Invoice_No] int NULL DEFAULT 0,
+    [Invoice_Status_No] int NULL DEFAULT 0,
+    [Order_Type_No] int NULL DEFAULT 0,
+    [Paid_Value] float NULL DEFAULT 0,
+    [payment_type_No] int NULL DEFAULT 0,
+    [Payment_Value] float NULL DEFAULT 0,
+    [point_No] int NULL DEFAULT 0,
+    [PointValue] float NULL DEFAULT 0,
+    [Print_copy] int NULL DEFAULT 0,
+    [ReservationTable_ID] int NULL DEFAULT 0,
+    [Sell_Date] date NULL,
+    [Sell_Time] datetime NULL,
+    [Store_No] int NULL DEFAULT 0,
+    [Tax_free_Card_No] nvarchar(255) NULL,
+    [waterID] int NULL DEFAULT 0,
+    [Year] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[MasterPurchase] (
+    [Branch_No] int NULL DEFAULT 0,
+    [Cashier_No] int NULL DEFAULT 0,
+    [Change_Value] float NULL DEFAULT 0,
+    [Cheque_No] nvarchar(50) NULL,
+    [Company_No] int NULL DEFAULT 0,
+    [DayCount] int NULL DEFAULT 0,
+    [Gift_Card_No] nvarchar(50) NULL,
+    [InvoiceWithTax] bit NULL DEFAULT 0,
+    [Note] nvarchar(max) NULL,
+    [Order_Type_No] int NULL DEFAULT 0,
+    [Paid_Value] float NULL DEFAULT 0,
+    [point_No] int NULL DEFAULT 0,
+    [Print_copy] int NULL DEFAULT 0,
+    [Purchase_No] int NULL DEFAULT 0,
+    [Purchase_Status_No] int NULL DEFAULT 0,
+    [Purchase_type_No] int NULL DEFAULT 0,
+    [PurchaseTypeID] int NULL DEFAULT 0,
+    [ReceivedStore] int NULL DEFAULT 0,
+    [Sell_Date] date NULL,
+    [Sell_Time] datetime NULL,
+    [Store_No] int NULL DEFAULT 0,
+    [Supplier_No] int NULL DEFAULT 0,
+    [SupplierInvoiceNumber] nvarchar(50) NULL,
+    [Tax_free_Card_No] nvarchar(50) NULL,
+    [Year] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[MasterReturnsProduct] (
+    [Branch_No] int NULL DEFAULT 0,
+    [CardType] tinyint NULL DEFAULT 0,
+    [Cashier_No] int NULL DEFAULT 0,
+    [Company_No] int NULL DEFAULT 0,
+    [CustomerNo] int NULL DEFAULT 0,
+    [Master_No] int NULL DEFAULT 0,
+    [PayType] tinyint NULL DEFAULT 0,
+    [point_No] int NULL DEFAULT 0,
+    [pointvalue] int NULL DEFAULT 0,
+    [QR_Code] varbinary(max) NULL,
+    [ReferanceInvoiceNo] int NULL DEFAULT 0,
+    [Return_Date] date NULL,
+    [Return_Time] datetime NULL,
+    [Store_No] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[MasterStaffMeals] (
+    [Branch_No] int NULL DEFAULT 0,
+    [Cashier_No] int NULL DEFAULT 0,
+    [Company_No] int NULL DEFAULT 0,
+    [Master_No] int NULL DEFAULT 0,
+    [point_No] nvarchar(255) NULL,
+    [Print_copy] int NULL DEFAULT 0,
+    [Sell_Date] datetime NULL,
+    [Sell_Time] datetime NULL,
+    [Store_No] int NULL DEFAULT 0,
+    [UserID] int NULL DEFAULT 0,
+    [Year] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[MasterWastedAndSample] (
+    [Branch_No] int NULL DEFAULT 0,
+    [Cashier_No] int NULL DEFAULT 0,
+    [Company_No] int NULL DEFAULT 0,
+    [Master_No] int NULL DEFAULT 0,
+    [MasterWS_Type] int NULL DEFAULT 0,
+    [point_No] int NULL DEFAULT 0,
+    [Print_copy] int NULL DEFAULT 0,
+    [Sell_Date] datetime NULL,
+    [Sell_Time] datetime NULL,
+    [Store_No] int NULL DEFAULT 0,
+    [Year] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[MasterWS_Type] (
+    [Desc_Arabic] nvarchar(255) NULL,
+    [Desc_English] nvarchar(255) NULL,
+    [MasterWS_ID] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[MixPayment] (
+    [Branch_No] int NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [Inv_No] int NULL DEFAULT 0,
+    [PayID] int NULL DEFAULT 0,
+    [Payment_Type] int NULL DEFAULT 0,
+    [Payment_Value] float NULL DEFAULT 0,
+    [Point_No] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[MixPayments] (
+    [BranchID] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [Inv_No] int NULL DEFAULT 0,
+    [PayID] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[MultiStoreQuantity] (
+    [BranchID] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [HeightCost] float NULL DEFAULT 0,
+    [lastcost] float NULL DEFAULT 0,
+    [LowerCost] float NULL DEFAULT 0,
+    [P_Cost] float NULL DEFAULT 0,
+    [P_Current_Qnty] int NULL DEFAULT 0,
+    [ProductNo] nvarchar(255) NULL,
+    [StoreNo] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[Offer] (
+    [BranchID] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [Effective] bit NULL DEFAULT 0,
+    [Gift_On_Price] float NULL DEFAULT 0,
+    [Gift_On_Qty] float NULL DEFAULT 0,
+    [Method_of_inclusion_in_display_screen_sales] nvarchar(255) NULL,
+    [Offer_Barcode] nvarchar(255) NULL,
+    [Offer_Discount_Per] float NULL DEFAULT 0,
+    [Offer_First_Printer] nvarchar(255) NULL,
+    [Offer_Id] int NULL DEFAULT 0,
+    [Offer_ImageURL] nvarchar(255) NULL,
+    [Offer_Item_ID] int NULL DEFAULT 0,
+    [Offer_Mode] nvarchar(255) NULL,
+    [Offer_Name_A] nvarchar(255) NULL,
+    [Offer_Name_E] nvarchar(255) NULL,
+    [Offer_Period_H_Frome] datetime NULL,
+    [Offer_Period_H_To] datetime NULL,
+    [Offer_Period_M_Frome] datetime NULL,
+    [Offer_Period_M_To] datetime NULL,
+    [Offer_Secondary_Printer] nvarchar(255) NULL,
+    [Show_Offer] bit NULL DEFAULT 0,
+    [Sub_Cat_ID] int NULL DEFAULT 0,
+    [Total_Offer_Price] float NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[Offer_Condition_Items] (
+    [AllowShowAllProducts] bit NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [Condition_No] int NULL DEFAULT 0,
+    [Offer_No] int NULL DEFAULT 0,
+    [Offer_Qty_Mode] int NULL DEFAULT 0,
+    [P_Barcode] nvarchar(255) NULL,
+    [Price] float NULL DEFAULT 0,
+    [Qty] float NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[Offer_Conditions] (
+    [BranchID] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [Condition_Descreption] nvarchar(255) NULL,
+    [Condition_No] int NULL DEFAULT 0,
+    [Condition_Order] int NULL DEFAULT 0,
+    [Offer_No] int NULL DEFAULT 0,
+    [required] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[OfferGift_Qty] (
+    [BranchID] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [CustomerChoose] bit NULL DEFAULT 0,
+    [Gift_ID] int NULL DEFAULT 0,
+    [Gift_ModePrice] int NULL DEFAULT 0,
+    [Gift_On_Price] bit NULL DEFAULT 0,
+    [Gift_On_Qty] bit NULL DEFAULT 0,
+    [Offer_Discount_Per] float NULL DEFAULT 0,
+    [Offer_No] int NULL DEFAULT 0,
+    [P_Barcode] nvarchar(255) NULL,
+    [P_Barcode_Gift] nvarchar(255) NULL,
+    [Price_Gift] float NULL DEFAULT 0,
+    [Qty_Gift] float NULL DEFAULT 0,
+    [SameItem] bit NULL DEFAULT 0,
+    [SameItemDiscount] nvarchar(255) NULL,
+    [SeclecedItem] bit NULL DEFAULT 0,
+    [Total_Offer_Price] float NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[OffersDetails] (
+    [ActiveOfferPrice] bit NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 0,
+    [ChoseItems] bit NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [ItemNo] nvarchar(50) NULL,
+    [OfferNo] int NULL DEFAULT 0,
+    [OfferPrice] decimal(18,3) NULL DEFAULT 0,
+    [OfferQty] decimal(18,3) NULL DEFAULT 0,
+    [SrNo] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[OpenAndClosePoint] (
+    [CloseDate] datetime NULL,
+    [CloseTime] datetime NULL,
+    [OpenDate] datetime NULL,
+    [OpenTime] datetime NULL,
+    [POSNo] nvarchar(255) NULL,
+    [PosStatus] int NULL DEFAULT 0,
+    [TodayDate] datetime NULL
+);
+GO
+CREATE TABLE [dbo].[OrderType] (
+    [ADesc] nvarchar(255) NULL,
+    [EDesc] nvarchar(255) NULL,
+    [No] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[Payment_Vouchers] (
+    [Bank_No] int NULL DEFAULT 0,
+    [BankBrch_No] int NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 0,
+    [Check_Date] datetime NULL,
+    [Check_No] nvarchar(255) NULL,
+    [CompID] int NULL DEFAULT 0,
+    [Deposite] bit NULL DEFAULT 0,
+    [FirstUser] bit NULL DEFAULT 0,
+    [Paid_To] int NULL DEFAULT 0,
+    [Pymnt_Time] datetime NULL,
+    [Pymnt_Vouch_Date] datetime NULL,
+    [Pymnt_Vouch_ID] int NULL DEFAULT 0,
+    [Pymnt_Vouch_Type] int NULL DEFAULT 0,
+    [Pymnt_Vouch_Val] float NULL DEFAULT 0,
+    [Statment] nvarchar(255) NULL,
+    [UserName] int NULL DEFAULT 0,
+    [Visibility] bit NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[PaymentProcessor] (
+    [Process_ID] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[PaymentsTypes] (
+    [ADesc] nvarchar(255) NULL,
+    [EDesc] nvarchar(255) NULL,
+    [Pymnt_Type_ID] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[PaymentTaxFree] (
+    [CashID] int NULL DEFAULT 0,
+    [CustomerID] int NULL DEFAULT 0,
+    [CustomerName] nvarchar(255) NULL,
+    [DateTime] datetime NULL,
+    [img_Tax] varbinary(max) NULL,
+    [Inv_No] int NULL DEFAULT 0,
+    [Tax] float NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[PointCard] (
+    [CountPoint] int NULL DEFAULT 0,
+    [PointCardNo] nvarchar(255) NULL,
+    [TotalOfPoint] decimal(18,3) NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[Points_Informations] (
+    [AnyDesk_Address] nvarchar(255) NULL,
+    [branch_id] nvarchar(255) NULL,
+    [BranchID] int NULL DEFAULT 0,
+    [BranchNo] int NULL DEFAULT 0,
+    [CallCenter] nvarchar(255) NULL,
+    [ClientId] nvarchar(255) NULL,
+    [Company_ID] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [ComputerName] nvarchar(255) NULL,
+    [DataBaseName] nvarchar(255) NULL,
+    [InstanceName] nvarchar(255) NULL,
+    [LastBackUp] nvarchar(255) NULL,
+    [LastInv] date NULL,
+    [Other_Address] nvarchar(255) NULL,
+    [Outlet_ID] nvarchar(255) NULL,
+    [Password] nvarchar(255) NULL,
+    [Point_AName] nvarchar(255) NULL,
+    [Point_EName] nvarchar(255) NULL,
+    [Point_ID] nvarchar(255) NULL,
+    [SearchItems] nvarchar(255) NULL,
+    [SecretKey] nvarchar(255) NULL,
+    [TeamViewer_Address] nvarchar(255) NULL
+);
+GO
+CREATE TABLE [dbo].[PreMasterInvoice] (
+    [Branch_No] int NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 0,
+    [Capten_No] int NULL DEFAULT 0,
+    [Cashier_No] int NULL DEFAULT 0,
+    [Cheque_No] int NULL DEFAULT 0,
+    [Company_No] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [Customer_No] int NULL DEFAULT 0,
+    [Delivery_Man_No] int NULL DEFAULT 0,
+    [Delivery_Status_No] int NULL DEFAULT 0,
+    [Gift_Card_No] nvarchar(255) NULL,
+    [Invoice_No] int NULL DEFAULT 0,
+    [Invoice_Status_No] int NULL DEFAULT 0,
+    [Order_Type_No] int NULL DEFAULT 0,
+    [Paid_Value] float NULL DEFAULT 0,
+    [payment_type_No] int NULL DEFAULT 0,
+    [Payment_Value] float NULL DEFAULT 0,
+    [point_No] int NULL DEFAULT 0,
+    [Print_copy] int NULL DEFAULT 0,
+    [ReservationTable_ID] int NULL DEFAULT 0,
+    [Sell_Date] datetime NULL,
+    [Sell_Time] datetime NULL,
+    [Store_No] int NULL DEFAULT 0,
+    [Tax_free_Card_No] nvarchar(255) NULL,
+    [Year] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[PriceType] (
+    [Price_ID] int NULL DEFAULT 0,
+    [PriceDecAr] float NULL DEFAULT 0,
+    [PriceDecEn] float NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[PrinterInformation] (
+    [PrinterID] int NULL DEFAULT 0,
+    [PrinterName] nvarchar(255) NULL
+);
+GO
+CREATE TABLE [dbo].[Products] (
+    [P_ID] nvarchar(50) NULL,
+    [P_SubCat_No] int NULL DEFAULT 0,
+    [P_Barcode] nvarchar(50) NULL,
+    [p_SrlNo] nvarchar(255) NULL,
+    [P_ADesc] nvarchar(255) NULL,
+    [P_Unit_No] int NULL DEFAULT 0,
+    [P_Cat_No] int NULL DEFAULT 0,
+    [P_Store_No] int NULL DEFAULT 0,
+    [P_Tax] float NULL DEFAULT 0,
+    [P_Price1] float NULL DEFAULT 0,
+    [P_Price2] float NULL DEFAULT 0,
+    [P_Price3] float NULL DEFAULT 0,
+    [P_Services] float NULL DEFAULT 0,
+    [P_Discount] float NULL DEFAULT 0,
+    [P_Current_Qnty] int NULL DEFAULT 0,
+    [P_Min_Qnty] int NULL DEFAULT 0,
+    [P_Max_Qnty] int NULL DEFAULT 0,
+    [P_Notes] nvarchar(255) NULL,
+    [P_Start_Qty] float NULL DEFAULT 0,
+    [P_Cost] float NULL DEFAULT 0,
+    [P_Points] int NULL DEFAULT 0,
+    [P_Image] varbinary(max) NULL,
+    [P_EDesc] nvarchar(255) NULL,
+    [P_IsActive] bit NULL DEFAULT 0,
+    [P_IsVisible] bit NULL DEFAULT 0,
+    [P_ImagePath] nvarchar(255) NULL,
+    [Product_Quantity] float NULL DEFAULT 0,
+    [IsScale] bit NULL DEFAULT 0,
+    [UpperDiscount] float NULL DEFAULT 0,
+    [firstCost] float NULL DEFAULT 0,
+    [lastcost] float NULL DEFAULT 0,
+    [LowerCost] float NULL DEFAULT 0,
+    [HeightCost] float NULL DEFAULT 0,
+    [DisplayScreenImage] nvarchar(255) NULL,
+    [SupplierNo] int NULL DEFAULT 0,
+    [ValidPeriod] nvarchar(50) NULL,
+    [QtyLessThanZero] bit NULL DEFAULT 0,
+    [ManufacturingQty] float NULL DEFAULT 0,
+    [Deducted_expense] bit NULL DEFAULT 0,
+    [DateValidPeriod] datetime NULL,
+    [EBT] bit NULL DEFAULT 0,
+    [RequestID] bit NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[PurchaseSlaveTable] (
+    [BranchID] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [Item_Barcode] nvarchar(255) NULL
+);
+GO
+CREATE TABLE [dbo].[PurchaseType] (
+    [PurchaseDescAr] nvarchar(255) NULL,
+    [PurchaseDescEn] nvarchar(255) NULL,
+    [TypeID] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[Receipt_Vouchers] (
+    [Bank_No] int NULL DEFAULT 0,
+    [BankBrch_No] int NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 0,
+    [CashierID] int NULL DEFAULT 0,
+    [Check_Date] datetime NULL,
+    [Check_No] nvarchar(255) NULL,
+    [CompID] int NULL DEFAULT 0,
+    [Deposite] bit NULL DEFAULT 0,
+    [FirstUser] bit NULL DEFAULT 0,
+    [InvoiceID] int NULL DEFAULT 0,
+    [IsPremium] bit NULL DEFAULT 0,
+    [PosNo] int NULL DEFAULT 0,
+    [Receipt_From] int NULL DEFAULT 0,
+    [Receipt_Voucher_Date] datetime NULL,
+    [Receipt_Voucher_ID] int NULL DEFAULT 0,
+    [Receipt_Voucher_Type] int NULL DEFAULT 0,
+    [Receipt_Voucher_Val] float NULL DEFAULT 0,
+    [Statment] nvarchar(255) NULL,
+    [ToPoint] bit NULL DEFAULT 0,
+    [UserNo] int NULL DEFAULT 0,
+    [Visibility] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[ReceiptsCash] (
+    [CashInBox] nvarchar(255) NULL,
+    [DiffVal] float NULL DEFAULT 0,
+    [ReceiptDate] datetime NULL,
+    [ReceiptDescription] nvarchar(255) NULL,
+    [ReceiptManager] nvarchar(255) NULL,
+    [ReceiptNo] int NULL DEFAULT 0,
+    [ReceiptPOSNo] int NULL DEFAULT 0,
+    [ReceiptTime] datetime NULL,
+    [ReceiptUserId] int NULL DEFAULT 0,
+    [ReceiptValue] float NULL DEFAULT 0,
+    [ReturnTotal] float NULL DEFAULT 0,
+    [SalesTotal] float NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[RentalCustomer] (
+    [BranchID] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [ID] int NULL DEFAULT 0,
+    [No] int NULL DEFAULT 0,
+    [P_Date] datetime NULL,
+    [P_statuse] int NULL DEFAULT 0,
+    [P_Total] float NULL DEFAULT 0,
+    [P_type] int NULL DEFAULT 0,
+    [P_value] float NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[SalesCards] (
+    [Barcod_Altrat] nvarchar(255) NULL,
+    [CardAccount] nvarchar(255) NULL,
+    [CardId] nvarchar(255) NULL,
+    [CardName] nvarchar(255) NULL,
+    [CardRate] nvarchar(255) NULL
+);
+GO
+CREATE TABLE [dbo].[ScaleSettings] (
+    [BranchID] int NULL DEFAULT 0,
+    [ClassType] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [ConversionFactor] float NULL DEFAULT 0,
+    [ExportPath] nvarchar(255) NULL,
+    [HideFirstRow] bit NULL DEFAULT 0,
+    [RunPath] nvarchar(255) NULL,
+    [ScaleModel] int NULL DEFAULT 0,
+    [ScaleName] nvarchar(255) NULL,
+    [ScalePrice] bit NULL DEFAULT 0,
+    [ScaleWeight] bit NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[ScreenPoints] (
+    [Point_id] int NULL DEFAULT 0,
+    [Screen_id] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[Screens] (
+    [DisplayOrderNo] int NULL DEFAULT 0,
+    [MoveNext] nvarchar(255) NULL,
+    [MovePrev] nvarchar(255) NULL,
+    [Point] int NULL DEFAULT 0,
+    [Position5] nvarchar(255) NULL,
+    [ScreenActive] nvarchar(255) NULL,
+    [ScreenDesc] nvarchar(255) NULL,
+    [ScreenForm] nvarchar(255) NULL,
+    [ScreenNo] int NULL DEFAULT 0,
+    [ScreenX] nvarchar(255) NULL,
+    [ScreenY] nvarchar(255) NULL
+);
+GO
+CREATE TABLE [dbo].[ScreensTransactions] (
+    [Branch_id] int NULL DEFAULT 0,
+    [Comp_id] int NULL DEFAULT 0,
+    [Invoice_No] int NULL DEFAULT 0,
+    [IsTable] bit NULL DEFAULT 0,
+    [Notes] nvarchar(255) NULL,
+    [OrderStatus] nvarchar(255) NULL,
+    [Point_id] nvarchar(255) NULL,
+    [Screen_No] int NULL DEFAULT 0,
+    [ScreenNo] int NULL DEFAULT 0,
+    [ScreenStatus] int NULL DEFAULT 0,
+    [Table_No] nvarchar(255) NULL,
+    [TableNo] int NULL DEFAULT 0,
+    [trans_id] int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [TransactionDate] datetime NULL,
+    [TransactionType] int NULL DEFAULT 0,
+    [UpLoadScreen] bit NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[SecMasterPurchase] (
+    [Branch_No] int NULL DEFAULT 0,
+    [Cashier_No] int NULL DEFAULT 0,
+    [Change_Value] float NULL DEFAULT 0,
+    [Cheque_No] int NULL DEFAULT 0,
+    [Company_No] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [Gift_Card_No] nvarchar(255) NULL,
+    [InvoiceWithTax] float NULL DEFAULT 0,
+    [Note] nvarchar(255) NULL,
+    [Order_Type_No] int NULL DEFAULT 0,
+    [Paid_Value] float NULL DEFAULT 0,
+    [point_No] int NULL DEFAULT 0,
+    [Print_copy] int NULL DEFAULT 0,
+    [Purchase_No] int NULL DEFAULT 0,
+    [Purchase_Status_No] int NULL DEFAULT 0,
+    [Purchase_type_No] int NULL DEFAULT 0,
+    [PurchaseTypeID] int NULL DEFAULT 0,
+    [Sell_Date] datetime NULL,
+    [Sell_Time] datetime NULL,
+    [Store_No] int NULL DEFAULT 0,
+    [Supplier_No] int NULL DEFAULT 0,
+    [SupplierInvoiceNumber] int NULL DEFAULT 0,
+    [Tax_free_Card_No] nvarchar(255) NULL,
+    [Year] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[SecSlavePurchase] (
+    [Discount_Per] float NULL DEFAULT 0,
+    [IndexRow] int NULL DEFAULT 0,
+    [Item_Barcode] nvarchar(255) NULL,
+    [Item_Cost] float NULL DEFAULT 0,
+    [Products_Desc] nvarchar(255) NULL,
+    [Purchase_No] int NULL DEFAULT 0,
+    [Qty] float NULL DEFAULT 0,
+    [Sell_Price] float NULL DEFAULT 0,
+    [serial] nvarchar(255) NULL,
+    [Service_Per] float NULL DEFAULT 0,
+    [Sub_Cat_ID] int NULL DEFAULT 0,
+    [Tax_Per] float NULL DEFAULT 0,
+    [Unit_Price] float NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[SelseMan] (
+    [Commission] float NULL DEFAULT 0,
+    [SelseManName] nvarchar(255) NULL,
+    [SelseManNO] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[Serial] (
+    [ProdectID] int NULL DEFAULT 0,
+    [SerialNumberID] nvarchar(255) NULL
+);
+GO
+CREATE TABLE [dbo].[SerialMove] (
+    [SerialNumberID] nvarchar(255) NULL,
+    [Inv_No] int NULL DEFAULT 0,
+    [Vou_No] int NULL DEFAULT 0,
+    [Rinv_no] int NULL DEFAULT 0,
+    [Prodact] nvarchar(255) NULL,
+    [RVou_No] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[SettingAccount] (
+    [BranchNo] int NULL DEFAULT 0,
+    [Cards] int NULL DEFAULT 0,
+    [CashAccount] int NULL DEFAULT 0,
+    [CustomersAccount] int NULL DEFAULT 0,
+    [Discount] int NULL DEFAULT 0,
+    [ID] int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [OutPurchase] int NULL DEFAULT 0,
+    [PurchaseAccount] int NULL DEFAULT 0,
+    [RPurchaseAccount] int NULL DEFAULT 0,
+    [RSalesAccount] int NULL DEFAULT 0,
+    [SalesAccount] int NULL DEFAULT 0,
+    [Services] int NULL DEFAULT 0,
+    [Suppliers] int NULL DEFAULT 0,
+    [Tax0] int NULL DEFAULT 0,
+    [Tax16] int NULL DEFAULT 0,
+    [Tax4] int NULL DEFAULT 0,
+    [Tax8] int NULL DEFAULT 0,
+    [Vtinv] int NULL DEFAULT 0,
+    [VtP] int NULL DEFAULT 0,
+    [VtPay] int NULL DEFAULT 0,
+    [VtRecipt] int NULL DEFAULT 0,
+    [VtRinv] int NULL DEFAULT 0,
+    [VtRP] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[SettingsProgram] (
+    [PointNumber] int NULL DEFAULT 0,
+    [ID] int NULL DEFAULT 0,
+    [Description] nvarchar(255) NULL,
+    [Status] nvarchar(255) NULL,
+    [Password] nvarchar(255) NULL,
+    [CompID] int NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[SetUpScreenDetails] (
+    [AccountId] nvarchar(255) NULL,
+    [AuthCode] nvarchar(255) NULL,
+    [AVS_Id] int NULL DEFAULT 0,
+    [chk_ProcessDebit] bit NULL DEFAULT 0,
+    [chk_RequireCVV2] bit NULL DEFAULT 0,
+    [CommisionValue] decimal(18,3) NULL DEFAULT 0,
+    [Factor1] nvarchar(255) NULL,
+    [Factor2] nvarchar(255) NULL,
+    [IsActive] bit NULL DEFAULT 0,
+    [Merchant_No] nvarchar(255) NULL,
+    [Mode] nvarchar(255) NULL,
+    [Notes] nvarchar(255) NULL,
+    [PaymentID] int NULL DEFAULT 0,
+    [PortNo] nvarchar(255) NULL,
+    [POSID] nvarchar(255) NULL,
+    [PrimaryURL] nvarchar(255) NULL,
+    [Process_ID] int NULL DEFAULT 0,
+    [RoutingId] nvarchar(255) NULL,
+    [RoutingNm] nvarchar(255) NULL,
+    [SecondorayURL] nvarchar(255) NULL,
+    [SecretKey] nvarchar(255) NULL,
+    [SetUPID] int NULL DEFAULT 0,
+    [SupportToken] bit NULL DEFAULT 0,
+    [Terminal_No] nvarchar(255) NULL,
+    [TimeOut] nvarchar(255) NULL
+);
+GO
+CREATE TABLE [dbo].[SlaveAltrativProduct] (
+    [Barcod] nvarchar(255) NULL,
+    [BranchID] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [Inv_No] int NULL DEFAULT 0,
+    [Item_Barcode] nvarchar(255) NULL,
+    [Item_Cost] float NULL DEFAULT 0,
+    [Products_Desc] nvarchar(255) NULL,
+    [Qty] float NULL DEFAULT 0,
+    [Sell_Price] float NULL DEFAULT 0,
+    [serial] bit NULL DEFAULT 0,
+    [Service_Per] float NULL DEFAULT 0,
+    [Sub_Cat_ID] int NULL DEFAULT 0,
+    [Tax_Per] float NULL DEFAULT 0,
+    [Unit_Price] float NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[SlaveDTable] (
+    [BranchID] int NULL DEFAULT 0,
+    [Cadress] nvarchar(255) NULL,
+    [CompID] int NULL DEFAULT 0,
+    [CustomerID] int NULL DEFAULT 0,
+    [CustomerName] nvarchar(255) NULL,
+    [Ddate] datetime NULL,
+    [Dinssu] nvarchar(255) NULL,
+    [Discount_Per] float NULL DEFAULT 0,
+    [Dnote] nvarchar(255) NULL,
+    [Dtime] datetime NULL,
+    [IndexRow] int NULL DEFAULT 0,
+    [isFamilyCombo] bit NULL DEFAULT 0,
+    [IsLocalOrder] bit NULL DEFAULT 0,
+    [Item_Barcode] nvarchar(255) NULL,
+    [Item_Cost] float NULL DEFAULT 0,
+    [Item_ID] int NULL DEFAULT 0,
+    [NumberOfPrint] int NULL DEFAULT 0,
+    [OldHoldNumber] int NULL DEFAULT 0,
+    [Phone1] nvarchar(255) NULL,
+    [Phone2] nvarchar(255) NULL,
+    [Price_Type] float NULL DEFAULT 0,
+    [Ptoducts_Desc] nvarchar(255) NULL,
+    [Qty] float NULL DEFAULT 0,
+    [QtyInHold] float NULL DEFAULT 0,
+    [Sell_Price] float NULL DEFAULT 0,
+    [Sell_Time] datetime NULL,
+    [serial] nvarchar(255) NULL,
+    [Service_Per] float NULL DEFAULT 0,
+    [Sub_Cat_ID] int NULL DEFAULT 0,
+    [Table_No] int NULL DEFAULT 0,
+    [Tax_Per] float NULL DEFAULT 0,
+    [Unit_Price] float NULL DEFAULT 0,
+    [WithService] nvarchar(255) NULL
+);
+GO
+CREATE TABLE [dbo].[SlaveInv] (
+    [BranchNo] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [Cust_CarNumber] nvarchar(50) NULL,
+    [Discount_Per] float NULL DEFAULT 0,
+    [IndexRow] int NULL DEFAULT 0,
+    [Inv_No] int NULL DEFAULT 0,
+    [Item_Barcode] nvarchar(50) NULL,
+    [Item_Cost] float NULL DEFAULT 0,
+    [OfferPrice] decimal(18,3) NULL DEFAULT 0,
+    [OfferQty] decimal(18,3) NULL DEFAULT 0,
+    [POSNo] int NULL DEFAULT 0,
+    [Ptoducts_Desc] nvarchar(255) NULL,
+    [Qty] float NULL DEFAULT 0,
+    [Sell_Price] float NULL DEFAULT 0,
+    [serial] bit NULL DEFAULT 0,
+    [Service_Per] float NULL DEFAULT 0,
+    [Sub_Cat_ID] int NULL DEFAULT 0,
+    [Tax_Per] float NULL DEFAULT 0,
+    [Unit_Price] float NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[SlaveInvTemp] (
+    [BranchNo] int NULL DEFAULT 0,
+    [Cust_CarNumber] int NULL DEFAULT 0,
+    [Discount_Per] float NULL DEFAULT 0,
+    [IndexRow] int NULL DEFAULT 0,
+    [Inv_No] int NULL DEFAULT 0,
+    [Item_Barcode] nvarchar(255) NULL,
+    [Item_Cost] float NULL DEFAULT 0,
+    [OfferPrice] float NULL DEFAULT 0,
+    [OfferQty] float NULL DEFAULT 0,
+    [POSNo] int NULL DEFAULT 0,
+    [Ptoducts_Desc] nvarchar(255) NULL,
+    [Qty] float NULL DEFAULT 0,
+    [Sell_Price] float NULL DEFAULT 0,
+    [serial] nvarchar(255) NULL,
+    [Service_Per] float NULL DEFAULT 0,
+    [Sub_Cat_ID] int NULL DEFAULT 0,
+    [Tax_Per] float NULL DEFAULT 0,
+    [Unit_Price] float NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[SlavePurchase] (
+    [Bouns] float NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [Discount_Per] float NULL DEFAULT 0,
+    [ExpiryDate] datetime NULL,
+    [IndexRow] int NULL DEFAULT 0,
+    [Item_Barcode] nvarchar(50) NULL,
+    [Item_Cost] float NULL DEFAULT 0,
+    [Products_Desc] nvarchar(100) NULL,
+    [Purchase_No] int NULL DEFAULT 0,
+    [Qty] float NULL DEFAULT 0,
+    [Sell_Price] float NULL DEFAULT 0,
+    [serial] bit NULL DEFAULT 0,
+    [Service_Per] float NULL DEFAULT 0,
+    [Sub_Cat_ID] int NULL DEFAULT 0,
+    [Tax_Per] float NULL DEFAULT 0,
+    [Unit_Price] float NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[SlaveReturnsProduct] (
+    [BranchNo] int NULL DEFAULT 0,
+    [Discount_Per] float NULL DEFAULT 0,
+    [IndexRow] int NULL DEFAULT 0,
+    [Item_Barcode] nvarchar(50) NULL,
+    [Item_Cost] float NULL DEFAULT 0,
+    [OfferPrice] float NULL DEFAULT 0,
+    [OfferQty] float NULL DEFAULT 0,
+    [PosNo] int NULL DEFAULT 0,
+    [Ptoducts_Desc] nvarchar(100) NULL,
+    [Qty] float NULL DEFAULT 0,
+    [Sell_Price] float NULL DEFAULT 0,
+    [serial] bit NULL DEFAULT 0,
+    [Service_Per] float NULL DEFAULT 0,
+    [Slave_No] int NULL DEFAULT 0,
+    [Sub_Cat_ID] int NULL DEFAULT 0,
+    [Tax_Per] float NULL DEFAULT 0,
+    [Unit_Price] float NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[SlaveStaffMeals] (
+    [Discount_Per] float NULL DEFAULT 0,
+    [IndexRow] int NULL DEFAULT 0,
+    [Item_Barcode] nvarchar(255) NULL,
+    [Item_Cost] float NULL DEFAULT 0,
+    [Master_No] int NULL DEFAULT 0,
+    [Ptoducts_Desc] nvarchar(255) NULL,
+    [Qty] float NULL DEFAULT 0,
+    [Sell_Price] float NULL DEFAULT 0,
+    [serial] nvarchar(255) NULL,
+    [Service_Per] float NULL DEFAULT 0,
+    [Sub_Cat_ID] int NULL DEFAULT 0,
+    [Tax_Per] float NULL DEFAULT 0,
+    [Unit_Price] float NULL DEFAULT 0,
+    [User_ID] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[SlaveTable] (
+    [BranchID] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [CurrentCarOdometer] nvarchar(255) NULL,
+    [Cust_CarNumber] int NULL DEFAULT 0,
+    [CustomerID] int NULL DEFAULT 0,
+    [CustomerName] nvarchar(255) NULL,
+    [Discount_Per] float NULL DEFAULT 0,
+    [IndexRow] int NULL DEFAULT 0,
+    [isFamilyCombo] nvarchar(255) NULL,
+    [Item_Barcode] nvarchar(255) NULL,
+    [Item_Cost] float NULL DEFAULT 0,
+    [Item_ID] int NULL DEFAULT 0,
+    [N_Set] nvarchar(255) NULL,
+    [NumberOfPrint] int NULL DEFAULT 0,
+    [OfferPrice] float NULL DEFAULT 0,
+    [OfferQty] float NULL DEFAULT 0,
+    [OldCarOdometer] nvarchar(255) NULL,
+    [OldHoldNumber] int NULL DEFAULT 0,
+    [Price_Type] float NULL DEFAULT 0,
+    [Ptoducts_Desc] nvarchar(255) NULL,
+    [Qty] float NULL DEFAULT 0,
+    [QtyInHold] int NULL DEFAULT 0,
+    [Sell_Price] float NULL DEFAULT 0,
+    [Sell_Time] datetime NULL,
+    [serial] nvarchar(255) NULL,
+    [Service_Per] float NULL DEFAULT 0,
+    [Sub_Cat_ID] int NULL DEFAULT 0,
+    [Table_No] int NULL DEFAULT 0,
+    [Tax_Per] float NULL DEFAULT 0,
+    [Unit_Price] float NULL DEFAULT 0,
+    [waterID] int NULL DEFAULT 0,
+    [WithService] bit NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[SlaveWastedAndSample] (
+    [BranchID] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [Discount_Per] float NULL DEFAULT 0,
+    [IndexRow] int NULL DEFAULT 0,
+    [Item_Barcode] nvarchar(255) NULL,
+    [Item_Cost] float NULL DEFAULT 0,
+    [Master_No] int NULL DEFAULT 0,
+    [MasterWS_Type] int NULL DEFAULT 0,
+    [Ptoducts_Desc] nvarchar(255) NULL,
+    [Qty] float NULL DEFAULT 0,
+    [Sell_Price] float NULL DEFAULT 0,
+    [serial] nvarchar(255) NULL,
+    [Service_Per] float NULL DEFAULT 0,
+    [Sub_Cat_ID] int NULL DEFAULT 0,
+    [Tax_Per] float NULL DEFAULT 0,
+    [Unit_Price] float NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[SlavInvPre] (
+    [BranchID] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [Discount_Per] decimal(18,3) NULL DEFAULT 0,
+    [IndexRow] int NULL DEFAULT 0,
+    [Inv_No] int NULL DEFAULT 0,
+    [Item_Barcode] nvarchar(255) NULL,
+    [Item_Cost] decimal(18,3) NULL DEFAULT 0,
+    [OfferPrice] decimal(18,3) NULL DEFAULT 0,
+    [OfferQty] decimal(18,3) NULL DEFAULT 0,
+    [Ptoducts_Desc] nvarchar(255) NULL,
+    [Qty] decimal(18,3) NULL DEFAULT 0,
+    [Sell_Price] decimal(18,3) NULL DEFAULT 0,
+    [serial] bit NULL DEFAULT 0,
+    [Service_Per] decimal(18,3) NULL DEFAULT 0,
+    [Sub_Cat_ID] int NULL DEFAULT 0,
+    [Tax_Per] decimal(18,3) NULL DEFAULT 0,
+    [Unit_Price] decimal(18,3) NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[Stores] (
+    [BranchID] int NULL DEFAULT 0,
+    [BranchNo] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [CostAccount] float NULL DEFAULT 0,
+    [PurchasesStore] int NULL DEFAULT 0,
+    [SalesStore] int NULL DEFAULT 0,
+    [Store_Address] nvarchar(255) NULL,
+    [Store_AName] nvarchar(255) NULL,
+    [Store_EName] nvarchar(255) NULL,
+    [Store_ID] int NULL DEFAULT 0,
+    [Store_Notes] nvarchar(255) NULL,
+    [Store_Phone1] nvarchar(255) NULL,
+    [Store_Phone2] nvarchar(255) NULL
+);
+GO
+CREATE TABLE [dbo].[SubCategories] (
+    [BranchID] int NULL DEFAULT 0,
+    [Cat_EDesc] nvarchar(255) NULL,
+    [Cat_No] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [FromTime] datetime NULL,
+    [IsCombo] bit NULL DEFAULT 0,
+    [IsVisible] bit NULL DEFAULT 0,
+    [IsVisibleInPurchases] bit NULL DEFAULT 0,
+    [MainCategory_ID] int NULL DEFAULT 0,
+    [NumberOfPrint] nvarchar(255) NULL,
+    [ScreenNo] int NULL DEFAULT 0,
+    [Secondary_Printer] nvarchar(255) NULL,
+    [ShowOrderType] bit NULL DEFAULT 0,
+    [Sub_Cat_ADesc] nvarchar(255) NULL,
+    [Sub_Cat_EDesc] nvarchar(255) NULL,
+    [Sub_Cat_ID] int NULL DEFAULT 0,
+    [Sub_Cat_Image] nvarchar(255) NULL,
+    [Sub_Cat_Printer] nvarchar(255) NULL,
+    [ToTime] datetime NULL
+);
+GO
+CREATE TABLE [dbo].[Suppliers] (
+    [Acc] nvarchar(50) NULL,
+    [BranchID] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [Contact_Email] nvarchar(50) NULL,
+    [Contact_Mobile] nvarchar(50) NULL,
+    [Contact_Name] nvarchar(100) NULL,
+    [Contact_SSN] nvarchar(50) NULL,
+    [DebtCount] int NULL DEFAULT 0,
+    [DebtRoof] int NULL DEFAULT 0,
+    [Notes] nvarchar(250) NULL,
+    [ShowUnbiddenValue] bit NULL DEFAULT 0,
+    [Sup_Address] nvarchar(250) NULL,
+    [Sup_Email] nvarchar(50) NULL,
+    [Sup_Fax] nvarchar(50) NULL,
+    [Sup_ID] int NULL DEFAULT 0,
+    [Sup_Name] nvarchar(255) NULL,
+    [Sup_Phone1] nvarchar(50) NULL,
+    [Sup_Phone2] nvarchar(50) NULL,
+    [Sup_TaxNumber] nvarchar(50) NULL,
+    [Sup_UnderTax] bit NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[SuppliersItems] (
+    [ItemCost] float NULL DEFAULT 0,
+    [ItemNo] nvarchar(50) NULL,
+    [PurchasesDate] datetime NULL,
+    [SupplierNo] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[TableReservation] (
+    [C_ID] int NULL DEFAULT 0,
+    [C_Name] nvarchar(255) NULL,
+    [R_CodeCloseTable] nvarchar(255) NULL,
+    [R_CodeOpenTable] nvarchar(255) NULL,
+    [R_EndTime] datetime NULL,
+    [R_ID] int NULL DEFAULT 0,
+    [R_ImagePath] nvarchar(255) NULL,
+    [R_IsAvailable] bit NULL DEFAULT 0,
+    [R_IsConnectedToPort] nvarchar(255) NULL,
+    [R_IsPerHour] bit NULL DEFAULT 0,
+    [R_IsUsed] bit NULL DEFAULT 0,
+    [R_Name] nvarchar(255) NULL,
+    [R_RoomID] int NULL DEFAULT 0,
+    [R_StartTime] datetime NULL,
+    [R_TableBarcode] nvarchar(255) NULL,
+    [R_TableNumber] nvarchar(50) NULL
+);
+GO
+CREATE TABLE [dbo].[Tax] (
+    [NORSANIAActive] bit NULL DEFAULT 0,
+    [Tax_ID] int NULL DEFAULT 0,
+    [Tax_Value] float NULL DEFAULT 0,
+    [TaxARDesc] nvarchar(255) NULL,
+    [TAXEnDesc] nvarchar(255) NULL,
+    [CompID] int NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[TaxTypes] (
+    [Tax_ID] int NULL DEFAULT 0,
+    [Tax_Value] float NULL DEFAULT 0,
+    [Tax_Desc] nvarchar(255) NULL
+);
+GO
+CREATE TABLE [dbo].[Tbl_Allert] (
+    [DiscriptionsAr] nvarchar(255) NULL,
+    [DiscriptionsEn] nvarchar(255) NULL,
+    [EndDate] datetime NULL,
+    [EndTime] datetime NULL,
+    [ID] int NULL DEFAULT 0,
+    [IsActive] bit NULL DEFAULT 0,
+    [StartDate] datetime NULL,
+    [StartTime] datetime NULL
+);
+GO
+CREATE TABLE [dbo].[Tbl_Cities] (
+    [CompID] int NULL DEFAULT 0,
+    [EnName] nvarchar(255) NULL,
+    [ID] int NULL DEFAULT 0,
+    [ArName] nvarchar(255) NULL,
+    [BranchID] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[Tbl_InvNotTrans] (
+    [Inv_No] int NULL DEFAULT 0,
+    [OutLet_ID] nvarchar(255) NULL,
+    [Branch_ID] nvarchar(255) NULL
+);
+GO
+CREATE TABLE [dbo].[Tbl_Premiums] (
+    [CustomerID] int NULL DEFAULT 0,
+    [FirstPaid] float NULL DEFAULT 0,
+    [ID] int NULL DEFAULT 0,
+    [PaidValue] float NULL DEFAULT 0,
+    [PremiumCounts] nvarchar(255) NULL,
+    [PremiumValue] float NULL DEFAULT 0,
+    [VoucherNo] int NULL DEFAULT 0,
+    [PremiumDate] datetime NULL,
+    [CompID] int NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[Tbl_PurchaseTrans] (
+    [BranchID] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [PurchaseNo] int NULL DEFAULT 0,
+    [Vo_no] int NULL DEFAULT 0,
+    [VtP] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[Tbl_Region] (
+    [ArName] nvarchar(255) NULL,
+    [BranchID] int NULL DEFAULT 0,
+    [CalcDeliveryCost] bit NULL DEFAULT 0,
+    [CalcDeliveryValue] bit NULL DEFAULT 0,
+    [CityID] int NULL DEFAULT 0,
+    [CompanyPhone] nvarchar(255) NULL,
+    [CompID] int NULL DEFAULT 0,
+    [DeliveryCompany] nvarchar(255) NULL,
+    [DeliveryCost] nvarchar(255) NULL,
+    [DeliveryTax] int NULL DEFAULT 0,
+    [DeliveryValue] nvarchar(255) NULL,
+    [DriverID] int NULL DEFAULT 0,
+    [EnName] nvarchar(255) NULL,
+    [ID] int NULL DEFAULT 0,
+    [IsActive] bit NULL DEFAULT 0,
+    [LanguageID] int NULL DEFAULT 0,
+    [PrintCount] nvarchar(255) NULL,
+    [PrinterName] nvarchar(255) NULL,
+    [RepType] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[Tbl_SlavePremium] (
+    [MasterID] int NULL DEFAULT 0,
+    [Payback] bit NULL DEFAULT 0,
+    [PremiumDate] datetime NULL,
+    [PremiumValue] float NULL DEFAULT 0,
+    [ID] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[Tbl_SMS] (
+    [KeyNo] int NULL DEFAULT 0,
+    [LinkUrl] nvarchar(255) NULL,
+    [MsgText] nvarchar(255) NULL,
+    [SendMsgToCust] bit NULL DEFAULT 0,
+    [SendTime] datetime NULL,
+    [SubCat] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[Tbl_TransSale] (
+    [BranchID] int NULL DEFAULT 0,
+    [FromDate] datetime NULL,
+    [ID] int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [Invno] int NULL DEFAULT 0,
+    [IsSale] bit NULL DEFAULT 0,
+    [Todate] datetime NULL,
+    [TranNumber] float NULL DEFAULT 0,
+    [Vono] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[Tbl_ZIPCode] (
+    [BranchID] int NULL DEFAULT 0,
+    [ID] int NULL DEFAULT 0,
+    [Region_ID] int NULL DEFAULT 0,
+    [ZIPCODE] nvarchar(255) NULL
+);
+GO
+CREATE TABLE [dbo].[TempCancelSlaveTable] (
+    [CustomerName] nvarchar(255) NULL,
+    [Discount_Per] float NULL DEFAULT 0,
+    [IndexRow] int NULL DEFAULT 0,
+    [isFamilyCombo] nvarchar(255) NULL,
+    [Item_Barcode] nvarchar(255) NULL,
+    [Item_Cost] float NULL DEFAULT 0,
+    [Item_ID] int NULL DEFAULT 0,
+    [N_Set] nvarchar(255) NULL,
+    [NumberOfPrint] nvarchar(255) NULL,
+    [OldHoldNumber] int NULL DEFAULT 0,
+    [Order_No] int NULL DEFAULT 0,
+    [Price_Type] float NULL DEFAULT 0,
+    [Ptoducts_Desc] nvarchar(255) NULL,
+    [Qty] float NULL DEFAULT 0,
+    [QtyInHold] float NULL DEFAULT 0,
+    [Sell_Price] float NULL DEFAULT 0,
+    [Sell_Time] datetime NULL,
+    [serial] nvarchar(255) NULL,
+    [Service_Per] float NULL DEFAULT 0,
+    [StatusType] int NULL DEFAULT 0,
+    [Sub_Cat_ID] int NULL DEFAULT 0,
+    [Table_No] int NULL DEFAULT 0,
+    [Tax_Per] float NULL DEFAULT 0,
+    [Unit_Price] float NULL DEFAULT 0,
+    [waterID] int NULL DEFAULT 0,
+    [WithService] nvarchar(255) NULL
+);
+GO
+CREATE TABLE [dbo].[TempDSlaveTable] (
+    [CustomerName] nvarchar(255) NULL,
+    [Discount_Per] float NULL DEFAULT 0,
+    [IndexRow] int NULL DEFAULT 0,
+    [isFamilyCombo] nvarchar(255) NULL,
+    [Item_Barcode] nvarchar(255) NULL,
+    [Item_Cost] float NULL DEFAULT 0,
+    [Item_ID] int NULL DEFAULT 0,
+    [NumberOfPrint] int NULL DEFAULT 0,
+    [OldHoldNumber] int NULL DEFAULT 0,
+    [Order_No] int NULL DEFAULT 0,
+    [Price_Type] float NULL DEFAULT 0,
+    [Ptoducts_Desc] nvarchar(255) NULL,
+    [Qty] float NULL DEFAULT 0,
+    [QtyInHold] int NULL DEFAULT 0,
+    [Sell_Price] float NULL DEFAULT 0,
+    [Sell_Time] datetime NULL,
+    [serial] nvarchar(255) NULL,
+    [Service_Per] float NULL DEFAULT 0,
+    [StatusType] int NULL DEFAULT 0,
+    [Sub_Cat_ID] int NULL DEFAULT 0,
+    [Table_No] int NULL DEFAULT 0,
+    [Tax_Per] float NULL DEFAULT 0,
+    [Unit_Price] float NULL DEFAULT 0,
+    [WithService] bit NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[TempIntegration] (
+    [Amount] decimal(18,3) NULL DEFAULT 0,
+    [ARC] nvarchar(255) NULL,
+    [Balance] decimal(18,3) NULL DEFAULT 0,
+    [BatchNum] decimal(18,3) NULL DEFAULT 0,
+    [Branch_No] int NULL DEFAULT 0,
+    [CardType] nvarchar(255) NULL,
+    [ClientName] nvarchar(255) NULL,
+    [EntryType] nvarchar(255) NULL,
+    [ExpirationDate] datetime NULL,
+    [Fee] decimal(18,3) NULL DEFAULT 0,
+    [ID] int NULL DEFAULT 0,
+    [Inv_NoIntegration] nvarchar(255) NULL,
+    [message] nvarchar(255) NULL,
+    [PaymentType] nvarchar(255) NULL,
+    [Pos] int NULL DEFAULT 0,
+    [Reference_Id] nvarchar(255) NULL,
+    [ResponseCode] nvarchar(255) NULL,
+    [Signature] nvarchar(255) NULL,
+    [TaxAmount] decimal(18,3) NULL DEFAULT 0,
+    [TipAmount] decimal(18,3) NULL DEFAULT 0,
+    [TotalAmount] decimal(18,3) NULL DEFAULT 0,
+    [TransactionType] nvarchar(255) NULL,
+    [TransDateTime] datetime NULL,
+    [TSI] nvarchar(255) NULL,
+    [TVR] nvarchar(255) NULL
+);
+GO
+CREATE TABLE [dbo].[TempSlaveTable] (
+    [CustomerName] nvarchar(255) NULL,
+    [Discount_Per] float NULL DEFAULT 0,
+    [IndexRow] int NULL DEFAULT 0,
+    [isFamilyCombo] nvarchar(255) NULL,
+    [Item_Barcode] nvarchar(255) NULL,
+    [Item_Cost] float NULL DEFAULT 0,
+    [Item_ID] int NULL DEFAULT 0,
+    [N_Set] nvarchar(255) NULL,
+    [NumberOfPrint] int NULL DEFAULT 0,
+    [OldHoldNumber] int NULL DEFAULT 0,
+    [Order_No] int NULL DEFAULT 0,
+    [Price_Type] float NULL DEFAULT 0,
+    [Ptoducts_Desc] nvarchar(255) NULL,
+    [Qty] float NULL DEFAULT 0,
+    [QtyInHold] int NULL DEFAULT 0,
+    [ReturnToOrderScreen1] bit NULL DEFAULT 0,
+    [ReturnToOrderScreen4] bit NULL DEFAULT 0,
+    [ReturnToOrderScreen5] bit NULL DEFAULT 0,
+    [ReturnToOrderScreen6] bit NULL DEFAULT 0,
+    [Sell_Price] float NULL DEFAULT 0,
+    [Sell_Time] datetime NULL,
+    [serial] nvarchar(255) NULL,
+    [Service_Per] float NULL DEFAULT 0,
+    [StatusType] int NULL DEFAULT 0,
+    [Sub_Cat_ID] int NULL DEFAULT 0,
+    [Table_No] int NULL DEFAULT 0,
+    [Tax_Per] float NULL DEFAULT 0,
+    [Unit_Price] float NULL DEFAULT 0,
+    [waterID] int NULL DEFAULT 0,
+    [WithService] bit NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[TransctionPointsCustomer] (
+    [Branch_No] int NULL DEFAULT 0,
+    [Comp_ID] int NULL DEFAULT 0,
+    [Invoice_No] int NULL DEFAULT 0,
+    [Point_Id] int NULL DEFAULT 0,
+    [PointCardNo] nvarchar(255) NULL,
+    [PointsValue] float NULL DEFAULT 0,
+    [Trans_Id] int NULL DEFAULT 0,
+    [TranstionsDate] datetime NULL,
+    [TypeTranstions] nvarchar(255) NULL,
+    [Users_Id] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[UnitConvertion] (
+    [Convertion_ID] int NULL DEFAULT 0,
+    [Unit_ConvertionID] nvarchar(255) NULL,
+    [Unit_ID] nvarchar(255) NULL,
+    [UnitQty] float NULL DEFAULT 0,
+    [UnitQtyConvertion] float NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[UnitProductConvertion] (
+    [BigUnitBarcod] nvarchar(255) NULL,
+    [BigUnitPrice] float NULL DEFAULT 0,
+    [ItemNameOfBigUnitAr] nvarchar(255) NULL,
+    [ItemNameOfBigUnitEn] nvarchar(255) NULL,
+    [QuantityOfBigUnit] float NULL DEFAULT 0,
+    [QuantityOfSmallUnit] float NULL DEFAULT 0,
+    [SmallUnitBarcod] nvarchar(255) NULL
+);
+GO
+CREATE TABLE [dbo].[Units] (
+    [Unit_ADesc] nvarchar(255) NULL,
+    [Unit_EDesc] nvarchar(255) NULL,
+    [Unit_ID] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[UserGroups] (
+    [BranchID] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [UserGroup_ADesc] nvarchar(255) NULL,
+    [UserGroup_EDesc] nvarchar(255) NULL,
+    [UserGroup_ID] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[UserInOut] (
+    [ActionDate] datetime NULL,
+    [ActionTime] datetime NULL,
+    [InOrOut] nvarchar(255) NULL,
+    [TodayDate] datetime NULL,
+    [UserId] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[UserPremissions] (
+    [User_ID] int NULL DEFAULT 0,
+    [StaffMeals_Password] nvarchar(255) NULL,
+    [Sample_Password] nvarchar(255) NULL,
+    [ReturnProduct_Password] nvarchar(255) NULL,
+    [DeleteItemOfGrid_Password] nvarchar(255) NULL,
+    [OpenCash_Password] nvarchar(255) NULL,
+    [Wasted_Password] nvarchar(255) NULL,
+    [MaxDiscoun_Per] nvarchar(255) NULL,
+    [AllowOpenCash] bit NULL DEFAULT 0,
+    [AllowStaffOperation] bit NULL DEFAULT 0,
+    [AllowSampleOperation] bit NULL DEFAULT 0,
+    [AllowReturnProductOperation] bit NULL DEFAULT 0,
+    [AllowWastedOperation] bit NULL DEFAULT 0,
+    [AllowDiscounOperation] bit NULL DEFAULT 0,
+    [PrintInvoice] nvarchar(255) NULL,
+    [AllowPrintInvoice] bit NULL DEFAULT 0,
+    [AllowPremissionsEdit] bit NULL DEFAULT 0,
+    [AllowPremissionDelete] bit NULL DEFAULT 0,
+    [AllowPremissionAdd] bit NULL DEFAULT 0,
+    [ReceiptVouchaers] nvarchar(255) NULL,
+    [AllowReceiptVouchaers] bit NULL DEFAULT 0,
+    [PWAddNewItem] nvarchar(255) NULL,
+    [AllowAddNewItem] bit NULL DEFAULT 0,
+    [PrintProforma] nvarchar(255) NULL,
+    [AllowPrintProforma] bit NULL DEFAULT 0,
+    [ChangePrice] nvarchar(255) NULL,
+    [AllowChangePrice] bit NULL DEFAULT 0,
+    [AllowEDitPriceCustomer] bit NULL DEFAULT 0,
+    [AllowChangeSalePrice] bit NULL DEFAULT 0,
+    [PasswordChangeSalePrice] nvarchar(255) NULL,
+    [ChangeTotal] bit NULL DEFAULT 0,
+    [PrintGiftVoucher] bit NULL DEFAULT 0,
+    [OnlyReturnProcess] bit NULL DEFAULT 0,
+    [AddIssues] bit NULL DEFAULT 0,
+    [AddPurchases] bit NULL DEFAULT 0,
+    [AddReceipts] bit NULL DEFAULT 0,
+    [AddReturnPurchases] bit NULL DEFAULT 0,
+    [AddTransfer] bit NULL DEFAULT 0,
+    [PrintBarcode] bit NULL DEFAULT 0,
+    [ExitFromSalesScreen] nvarchar(255) NULL,
+    [GetBackup] bit NULL DEFAULT 0,
+    [PasswordDeleteItems] nvarchar(255) NULL,
+    [OperSalesReport] bit NULL DEFAULT 0,
+    [ChangePermitions] bit NULL DEFAULT 0,
+    [AllowManufacturingQty] bit NULL DEFAULT 0,
+    [Gifts] bit NULL DEFAULT 0,
+    [Gifts_Valus] int NULL DEFAULT 0,
+    [ReceivablesSales] bit NULL DEFAULT 0,
+    [ShowStoreSale] bit NULL DEFAULT 0,
+    [ShowProducts] bit NULL DEFAULT 0,
+    [CaptenBackgroundHoldColor] nvarchar(255) NULL,
+    [CaptenNameHoldColor] nvarchar(255) NULL,
+    [PWDBtnSplit] nvarchar(255) NULL,
+    [PwdChangeQty] nvarchar(255) NULL,
+    [NoRePrintInvoices] nvarchar(255) NULL,
+    [CompID] int NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 0,
+    [AllowTaxFree] bit NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[Users] (
+    [Address] nvarchar(255) NULL,
+    [AllowOpenCash] nvarchar(50) NULL,
+    [BranchID] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [Email_Address] nvarchar(255) NULL,
+    [EndShift] int NULL DEFAULT 0,
+    [Hired_Date] datetime NULL,
+    [img_Path] nvarchar(255) NULL,
+    [Language_ID] int NULL DEFAULT 0,
+    [Phone_No] nvarchar(50) NULL,
+    [User_Birthdate] datetime NULL,
+    [User_Full_Name] nvarchar(255) NULL,
+    [User_Group_No] int NULL DEFAULT 0,
+    [User_Login_Name] nvarchar(255) NULL,
+    [User_Pw] nvarchar(255) NULL,
+    [User_Status] int NULL DEFAULT 0,
+    [Users_ID] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[VisitDay] (
+    [AllDays] nvarchar(255) NULL,
+    [BranchID] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [Friday] nvarchar(255) NULL,
+    [Monday] nvarchar(255) NULL,
+    [Saturday] nvarchar(255) NULL,
+    [Sunday] nvarchar(255) NULL,
+    [Sup_ID] int NULL DEFAULT 0,
+    [Thursday] nvarchar(255) NULL,
+    [Tuesday] nvarchar(255) NULL,
+    [Wednesday] nvarchar(255) NULL
+);
+GO
+CREATE TABLE [dbo].[ActiveGroups] (
+    [ActiveGroup_ID] int NULL DEFAULT 0,
+    [ActiveGroup_AName] nvarchar(255) NULL,
+    [ActiveGroup_EName] nvarchar(255) NULL
+);
+GO
+CREATE TABLE [dbo].[Check_Master] (
+    [Check_Master_ID] int NULL DEFAULT 0,
+    [Bank_No] int NULL DEFAULT 0,
+    [Bank_Branch_No] int NULL DEFAULT 0,
+    [Account_No] nvarchar(255) NULL,
+    [Receipt_Date] datetime NULL,
+    [First_Check_No] nvarchar(255) NULL,
+    [Last_Check_No] nvarchar(255) NULL
+);
+GO
+CREATE TABLE [dbo].[Check_Details] (
+    [Check_Details_ID] int NULL DEFAULT 0,
+    [Check_Master_No] int NULL DEFAULT 0,
+    [Check_No] nvarchar(255) NULL,
+    [Chek_Status] int NULL DEFAULT 0,
+    [Notes] nvarchar(255) NULL
+);
+GO
+CREATE TABLE [dbo].[ContractGroups] (
+    [Cust_Group_ID] int NULL DEFAULT 0,
+    [Cust_Group_Name] nvarchar(255) NULL,
+    [Cust_Group_NameEng] nvarchar(255) NULL,
+    [Cust_Group_Status] int NULL DEFAULT 0,
+    [Cust_Group_Discount] float NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[Currency] (
+    [Cur_ID] int NULL DEFAULT 0,
+    [Cur_Name] nvarchar(255) NULL,
+    [Cur_Code] nvarchar(50) NULL,
+    [Cur_Convert_Value] float NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[PointInformation] (
+    [Point_ID] int NULL DEFAULT 0,
+    [Point_AName] nvarchar(255) NULL,
+    [Point_EName] nvarchar(255) NULL,
+    [Point_Status] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[IncomingVoucher_Master] (
+    [IncomVouch_M_ID] int NULL DEFAULT 0,
+    [IncomVouch_M_Srl] int NULL DEFAULT 0,
+    [Store_No] int NULL DEFAULT 0,
+    [User_No] int NULL DEFAULT 0,
+    [IncomVouch_Date] datetime NULL,
+    [Notes] nvarchar(255) NULL,
+    [IncomVouch_InDate] datetime NULL,
+    [RequestDate] datetime NULL,
+    [CusvenNo] int NULL DEFAULT 0,
+    [IncomVouch_Cusven] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[IncomingVoucher_Detail] (
+    [IncomVouch_D_ID] int NULL DEFAULT 0,
+    [IncomVouch_M_No] int NULL DEFAULT 0,
+    [Product_No] int NULL DEFAULT 0,
+    [Product_Qnty] float NULL DEFAULT 0,
+    [Product_Price] float NULL DEFAULT 0,
+    [Product_Total_Price] float NULL DEFAULT 0,
+    [Product_Expire_Date] datetime NULL
+);
+GO
+CREATE TABLE [dbo].[LastValues] (
+    [CompID] int NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 0,
+    [StoreNo] int NULL DEFAULT 0,
+    [MainCatNo] int NULL DEFAULT 0,
+    [SubCatNo] int NULL DEFAULT 0,
+    [TaxVal] float NULL DEFAULT 0,
+    [UnitNo] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[TBlWait] (
+    [Invoice_No] int NULL DEFAULT 0,
+    [Sell_Date] date NULL,
+    [Sell_Time] nvarchar(15) NULL,
+    [User_Full_Name] nvarchar(255) NULL,
+    [Cust_Name] nvarchar(255) NULL,
+    [Paid_Value] float NULL DEFAULT 0,
+    [point_No] int NULL DEFAULT 0,
+    [CardType] int NULL DEFAULT 0,
+    [Pymnt_Type_ID] int NULL DEFAULT 0,
+    [Cust_ID] int NULL DEFAULT 0,
+    [Cust_Address] nvarchar(255) NULL,
+    [Cust_Phone] nvarchar(255) NULL,
+    [Hold] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[SerialInv] (
+    [SerialNo] nvarchar(255) NULL,
+    [InvoiceNo] int NULL DEFAULT 0,
+    [BarcodNo] nvarchar(255) NULL
+);
+GO
+CREATE TABLE [dbo].[OutExpenses] (
+    [ID] int NULL DEFAULT 0,
+    [PurchaseNo] int NULL DEFAULT 0,
+    [Shipping] float NULL DEFAULT 0,
+    [Insurance] float NULL DEFAULT 0,
+    [Customsfees] float NULL DEFAULT 0,
+    [Clearance] float NULL DEFAULT 0,
+    [Transportation] float NULL DEFAULT 0,
+    [Workers] float NULL DEFAULT 0,
+    [Tax] float NULL DEFAULT 0,
+    [Storage] float NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[MaterialBalanceSettings] (
+    [SettingNo] int NULL DEFAULT 0,
+    [SettingName] nvarchar(255) NULL,
+    [MainGroup] int NULL DEFAULT 0,
+    [SubGroup] int NULL DEFAULT 0,
+    [KeyPrfix] nvarchar(50) NULL,
+    [ExportType] int NULL DEFAULT 0,
+    [FilePath] nvarchar(255) NULL,
+    [Waight] float NULL DEFAULT 0,
+    [Price] float NULL DEFAULT 0,
+    [PCharCount] nvarchar(50) NULL
+);
+GO
+CREATE TABLE [dbo].[Transfers] (
+    [ID] int NULL DEFAULT 0,
+    [Master] int NULL DEFAULT 0,
+    [Types] nvarchar(50) NULL,
+    [TransDate] datetime NULL,
+    [StoreTo] int NULL DEFAULT 0,
+    [StoreFrom] int NULL DEFAULT 0,
+    [Note] nvarchar(255) NULL,
+    [Barcode] nvarchar(50) NULL,
+    [Qty] float NULL DEFAULT 0,
+    [Cost] float NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 0
+);
+
+GO
+
+CREATE PROCEDURE [dbo].[SP_AddNew_Unit]
+    @UnitID int = NULL,
+    @UnitADesc nvarchar(255) = NULL,
+    @UnitEDesc nvarchar(255) = NULL
+AS
+BEGIN
+    IF EXISTS (SELECT 1 FROM [Units] WHERE Unit_ADesc = @UnitADesc)
+        RETURN -1;
+    INSERT INTO [Units] (Unit_ID, Unit_ADesc, Unit_EDesc)
+    VALUES (@UnitID, @UnitADesc, @UnitEDesc);
+    RETURN 0;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_Update_Unit]
+    @UnitID int = NULL,
+    @UnitADesc nvarchar(255) = NULL,
+    @UnitEDesc nvarchar(255) = NULL
+AS
+BEGIN
+    UPDATE [Units] SET Unit_ADesc = @UnitADesc, Unit_EDesc = @UnitEDesc
+    WHERE Unit_ID = @UnitID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_Delete_Unit]
+    @UnitID int
+AS
+BEGIN
+    IF EXISTS (SELECT 1 FROM Products WHERE P_Unit_No = @UnitID)
+        RETURN 0;
+    DELETE FROM Units WHERE Unit_ID = @UnitID;
+    RETURN 1;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_Select_UnitInformations_ByID]
+    @UnitID int = NULL
+AS
+BEGIN
+    SELECT * FROM [Units] WHERE Unit_ID = @UnitID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_SelectAll_UnitInformations]
+AS
+BEGIN
+    SELECT * FROM [Units] ORDER BY Unit_ID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_GetLastSrl_Unit]
+    @UnitID int OUTPUT
+AS
+BEGIN
+    SELECT @UnitID = ISNULL(MAX(Unit_ID), 0) + 1 FROM [Units];
+    SELECT @UnitID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_CheckUnitChild]
+    @UnitID int
+AS
+BEGIN
+    IF EXISTS (SELECT 1 FROM [Products] WHERE P_Unit_No = @UnitID)
+        RETURN 1;
+    RETURN 0;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_AddNew_MainCategory]
+    @CatID int = NULL,
+    @CatADesc nvarchar(255) = NULL,
+    @CatEDesc nvarchar(255) = NULL,
+    @CompID int = NULL,
+    @BranchID int = NULL
+AS
+BEGIN
+    IF EXISTS (SELECT 1 FROM [MainCategories] WHERE Cat_ADesc = @CatADesc AND CompID = @CompID AND BranchID = @BranchID)
+        RETURN -1;
+    INSERT INTO [MainCategories] (Cat_ID, Cat_ADesc, Cat_EDesc, CompID, BranchID)
+    VALUES (@CatID, @CatADesc, @CatEDesc, @CompID, @BranchID);
+    RETURN 0;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_Update_MainCategory]
+    @CatID int,
+    @BranchID int,
+    @CatADesc nvarchar(255),
+    @CatEDesc nvarchar(255)
+AS
+BEGIN
+    UPDATE MainCategories SET Cat_ADesc = @CatADesc, Cat_EDesc = @CatEDesc WHERE Cat_ID = @CatID AND BranchID = @BranchID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_Delete_MainCategory]
+    @CatID int = NULL
+AS
+BEGIN
+    DELETE FROM [MainCategories] WHERE Cat_ID = @CatID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_Select_MainCategoryInformations_ByID]
+    @CatID int = NULL,
+    @CompID int = NULL,
+    @BranchID int = NULL
+AS
+BEGIN
+    SELECT * FROM [MainCategories] WHERE Cat_ID = @CatID AND CompID = @CompID AND BranchID = @BranchID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_SelectAll_MainCategoryInformations]
+    @CompID int = NULL,
+    @BranchID int = NULL
+AS
+BEGIN
+    SELECT * FROM [MainCategories] WHERE CompID = @CompID AND BranchID = @BranchID ORDER BY Cat_ID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_GetLastSrl_MainCategory]
+    @CatID int OUTPUT,
+    @CompID int = NULL,
+    @BranchID int = NULL
+AS
+BEGIN
+    SELECT @CatID = ISNULL(MAX(Cat_ID), 0) + 1 FROM [MainCategories] WHERE CompID = @CompID AND BranchID = @BranchID;
+    SELECT @CatID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_CheckMainCategoryChild]
+    @MainCatNo int,
+    @CompID int,
+    @BranchID int
+AS
+BEGIN
+    IF EXISTS (SELECT 1 FROM [SubCategories] WHERE MainCategory_ID = @MainCatNo AND CompID = @CompID AND BranchID = @BranchID)
+        RETURN 1;
+    RETURN 0;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_AddNew_UserGroup]
+    @UserGroup_ID int = NULL,
+    @UserGroup_ADesc nvarchar(255) = NULL,
+    @UserGroup_EDesc nvarchar(255) = NULL
+AS
+BEGIN
+    IF EXISTS (SELECT 1 FROM [UserGroups] WHERE UserGroup_ADesc = @UserGroup_ADesc)
+        RETURN -1;
+    INSERT INTO [UserGroups] (UserGroup_ID, UserGroup_ADesc, UserGroup_EDesc)
+    VALUES (@UserGroup_ID, @UserGroup_ADesc, @UserGroup_EDesc);
+    RETURN 0;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_Update_UserGroup]
+    @UserGroupID int,
+    @UserGroupADesc nvarchar(255),
+    @UserGroupEDesc nvarchar(255)
+AS
+BEGIN
+    UPDATE UserGroups SET UserGroup_ADesc = @UserGroupADesc, UserGroup_EDesc = @UserGroupEDesc WHERE UserGroup_ID = @UserGroupID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_Delete_UserGroup]
+    @UserGroupID int
+AS
+BEGIN
+    DELETE FROM UserGroups WHERE UserGroup_ID = @UserGroupID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_Select_UserGroupsInformations_ByID]
+    @UserGroupID int
+AS
+BEGIN
+    SELECT * FROM UserGroups WHERE UserGroup_ID = @UserGroupID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_SelectAll_UserGroupsInformations]
+AS
+BEGIN
+    SELECT * FROM [UserGroups] ORDER BY UserGroup_ID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_GetLastSrl_UserGroup]
+    @UserGroupID int OUTPUT
+AS
+BEGIN
+    SELECT @UserGroupID = ISNULL(MAX(UserGroup_ID), 0) + 1 FROM [UserGroups];
+    SELECT @UserGroupID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_CheckUserGroupChild]
+    @MainCatNo int
+AS
+BEGIN
+    IF EXISTS (SELECT 1 FROM [Users] WHERE User_Group_No = @MainCatNo)
+        RETURN 1;
+    RETURN 0;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_AddNew_ActiveGroup]
+    @ActiveGroupID int = NULL,
+    @ActiveGroupAName nvarchar(255) = NULL,
+    @ActiveGroupEName nvarchar(255) = NULL
+AS
+BEGIN
+    IF EXISTS (SELECT 1 FROM [ActiveGroups] WHERE ActiveGroup_AName = @ActiveGroupAName)
+        RETURN -1;
+    INSERT INTO [ActiveGroups] (ActiveGroup_ID, ActiveGroup_AName, ActiveGroup_EName)
+    VALUES (@ActiveGroupID, @ActiveGroupAName, @ActiveGroupEName);
+    RETURN 0;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_Update_ActiveGroup]
+    @ActiveGroupID int = NULL,
+    @ActiveGroupAName nvarchar(255) = NULL,
+    @ActiveGroupEName nvarchar(255) = NULL
+AS
+BEGIN
+    UPDATE [ActiveGroups] SET ActiveGroup_AName = @ActiveGroupAName, ActiveGroup_EName = @ActiveGroupEName
+    WHERE ActiveGroup_ID = @ActiveGroupID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_Delete_ActiveGroup]
+    @ActiveGroupID int = NULL
+AS
+BEGIN
+    DELETE FROM [ActiveGroups] WHERE ActiveGroup_ID = @ActiveGroupID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_Select_ActiveGroupsInformations_ByID]
+    @ActiveGroupID int = NULL
+AS
+BEGIN
+    SELECT * FROM [ActiveGroups] WHERE ActiveGroup_ID = @ActiveGroupID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_SelectAll_ActiveGroupsInformations]
+AS
+BEGIN
+    SELECT * FROM [ActiveGroups] ORDER BY ActiveGroup_ID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_GetLastSrl_ActiveGroup]
+    @ActiveGroupID int OUTPUT
+AS
+BEGIN
+    SELECT @ActiveGroupID = ISNULL(MAX(ActiveGroup_ID), 0) + 1 FROM [ActiveGroups];
+    SELECT @ActiveGroupID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_AddNew_Bank]
+    @BankID int = NULL,
+    @BankAName nvarchar(255) = NULL,
+    @BankEName nvarchar(255) = NULL
+AS
+BEGIN
+    IF EXISTS (SELECT 1 FROM [Banks] WHERE Bank_AName = @BankAName)
+        RETURN -1;
+    INSERT INTO [Banks] (Bank_ID, Bank_AName, Bank_EName)
+    VALUES (@BankID, @BankAName, @BankEName);
+    RETURN 0;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_Update_Bank]
+    @BankID int = NULL,
+    @BankAName nvarchar(255) = NULL,
+    @BankEName nvarchar(255) = NULL
+AS
+BEGIN
+    UPDATE [Banks] SET Bank_AName = @BankAName, Bank_EName = @BankEName
+    WHERE Bank_ID = @BankID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_Delete_Bank]
+    @BankID int = NULL
+AS
+BEGIN
+    DELETE FROM [Banks] WHERE Bank_ID = @BankID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_Select_BankInformations_ByID]
+    @BankID int = NULL
+AS
+BEGIN
+    SELECT * FROM [Banks] WHERE Bank_ID = @BankID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_SelectAll_BankInformations]
+AS
+BEGIN
+    SELECT * FROM [Banks] ORDER BY Bank_ID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_GetLastSrl_Bank]
+    @BankID int OUTPUT
+AS
+BEGIN
+    SELECT @BankID = ISNULL(MAX(Bank_ID), 0) + 1 FROM [Banks];
+    SELECT @BankID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_AddNew_BankBranch]
+    @BankBranchID int = NULL,
+    @BankNo int = NULL,
+    @BankBranchAName nvarchar(255) = NULL,
+    @BankBranchEName nvarchar(255) = NULL,
+    @BankBranchAdress nvarchar(255) = NULL,
+    @BankBranchTel nvarchar(255) = NULL,
+    @BankBranchFax nvarchar(255) = NULL
+AS
+BEGIN
+    IF EXISTS (SELECT 1 FROM [BankBranches] WHERE Bank_Branch_AName = @BankBranchAName)
+        RETURN -1;
+    INSERT INTO [BankBranches] (Bank_Branch_ID, Bank_No, Bank_Branch_AName, Bank_Branch_EName, Bank_Branch_Address, Bank_Branch_Tel, Bank_Branch_Fax)
+    VALUES (@BankBranchID, @BankNo, @BankBranchAName, @BankBranchEName, @BankBranchAdress, @BankBranchTel, @BankBranchFax);
+    RETURN 0;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_Update_BankBranch]
+    @BankBranchID int = NULL,
+    @BankNo int = NULL,
+    @BankBranchAName nvarchar(255) = NULL,
+    @BankBranchEName nvarchar(255) = NULL,
+    @BankBranchAdress nvarchar(255) = NULL,
+    @BankBranchTel nvarchar(255) = NULL,
+    @BankBranchFax nvarchar(255) = NULL
+AS
+BEGIN
+    UPDATE [BankBranches] SET Bank_No = @BankNo, Bank_Branch_AName = @BankBranchAName, Bank_Branch_EName = @BankBranchEName, Bank_Branch_Address = @BankBranchAdress, Bank_Branch_Tel = @BankBranchTel, Bank_Branch_Fax = @BankBranchFax
+    WHERE Bank_Branch_ID = @BankBranchID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_Delete_BankBranch]
+    @BankBranchID int = NULL
+AS
+BEGIN
+    DELETE FROM [BankBranches] WHERE Bank_Branch_ID = @BankBranchID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_Select_BankBranchInformations_ByID]
+    @BankBranchID int = NULL
+AS
+BEGIN
+    SELECT * FROM [BankBranches] WHERE Bank_Branch_ID = @BankBranchID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_SelectAll_BankBranchInformations]
+AS
+BEGIN
+    SELECT * FROM [BankBranches] ORDER BY Bank_Branch_ID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_GetLastSrl_BankBranch]
+    @BankBranchID int OUTPUT
+AS
+BEGIN
+    SELECT @BankBranchID = ISNULL(MAX(Bank_Branch_ID), 0) + 1 FROM [BankBranches];
+    SELECT @BankBranchID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_Select_BankBranches_ByBankID]
+    @BankID int
+AS
+BEGIN
+    SELECT * FROM BankBranches WHERE Bank_No = @BankID ORDER BY Bank_Branch_ID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_AddNew_Cities]
+    @CitiesID int = NULL,
+    @CitiesAName nvarchar(255) = NULL,
+    @CitiesEName nvarchar(255) = NULL,
+    @CompID int = NULL,
+    @BranchID int = NULL
+AS
+BEGIN
+    IF EXISTS (SELECT 1 FROM [Tbl_Cities] WHERE ArName = @CitiesAName AND CompID = @CompID AND BranchID = @BranchID)
+        RETURN -1;
+    INSERT INTO [Tbl_Cities] (ID, ArName, EnName, CompID, BranchID)
+    VALUES (@CitiesID, @CitiesAName, @CitiesEName, @CompID, @BranchID);
+    RETURN 0;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_Update_Cities]
+    @CitiesID int = NULL,
+    @CitiesAName nvarchar(255) = NULL,
+    @CitiesEName nvarchar(255) = NULL,
+    @CompID int = NULL,
+    @BranchID int = NULL
+AS
+BEGIN
+    UPDATE [Tbl_Cities] SET ArName = @CitiesAName, EnName = @CitiesEName
+    WHERE ID = @CitiesID AND CompID = @CompID AND BranchID = @BranchID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_Delete_Cities]
+    @CitiesID int = NULL,
+    @CompID int = NULL,
+    @BranchID int = NULL
+AS
+BEGIN
+    DELETE FROM [Tbl_Cities] WHERE ID = @CitiesID AND CompID = @CompID AND BranchID = @BranchID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_Select_CitiesInformations_ByID]
+    @CitiesID int = NULL,
+    @CompID int = NULL,
+    @BranchID int = NULL
+AS
+BEGIN
+    SELECT * FROM [Tbl_Cities] WHERE ID = @CitiesID AND CompID = @CompID AND BranchID = @BranchID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_SelectAll_CitiesInformations]
+    @CompID int = NULL,
+    @BranchID int = NULL
+AS
+BEGIN
+    SELECT * FROM [Tbl_Cities] WHERE CompID = @CompID AND BranchID = @BranchID ORDER BY ID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_GetLastSrl_Cities]
+    @CitiesID int OUTPUT,
+    @CompID int = NULL,
+    @BranchID int = NULL
+AS
+BEGIN
+    SELECT @CitiesID = ISNULL(MAX(ID), 0) + 1 FROM [Tbl_Cities] WHERE CompID = @CompID AND BranchID = @BranchID;
+    SELECT @CitiesID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_AddNew_Ckeck_Master]
+    @CheckMasterID int = NULL,
+    @BankNo int = NULL,
+    @BankBranchNo int = NULL,
+    @AccountNo nvarchar(255) = NULL,
+    @ReceiptDate datetime = NULL,
+    @FirstCheckNo nvarchar(255) = NULL,
+    @LastCheckNo nvarchar(255) = NULL
+AS
+BEGIN
+    INSERT INTO [Check_Master] (Check_Master_ID, Bank_No, Bank_Branch_No, Account_No, Receipt_Date, First_Check_No, Last_Check_No)
+    VALUES (@CheckMasterID, @BankNo, @BankBranchNo, @AccountNo, @ReceiptDate, @FirstCheckNo, @LastCheckNo);
+    RETURN 0;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_Update_Ckeck_Master]
+    @CheckMasterID int = NULL,
+    @BankNo int = NULL,
+    @BankBranchNo int = NULL,
+    @AccountNo nvarchar(255) = NULL,
+    @ReceiptDate datetime = NULL,
+    @FirstCheckNo nvarchar(255) = NULL,
+    @LastCheckNo nvarchar(255) = NULL
+AS
+BEGIN
+    UPDATE [Check_Master] SET Bank_No = @BankNo, Bank_Branch_No = @BankBranchNo, Account_No = @AccountNo, Receipt_Date = @ReceiptDate, First_Check_No = @FirstCheckNo, Last_Check_No = @LastCheckNo
+    WHERE Check_Master_ID = @CheckMasterID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_Delete_Ckeck_Master]
+    @CheckMasterID int = NULL
+AS
+BEGIN
+    DELETE FROM [Check_Master] WHERE Check_Master_ID = @CheckMasterID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_Select_Ckeck_Master_ByID]
+    @CheckMasterID int = NULL
+AS
+BEGIN
+    SELECT * FROM [Check_Master] WHERE Check_Master_ID = @CheckMasterID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_SelectAll_Ckeck_MasterInformations]
+AS
+BEGIN
+    SELECT * FROM [Check_Master] ORDER BY Check_Master_ID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_GetLastSrl_Ckeck_Master]
+    @CheckMasterID int OUTPUT
+AS
+BEGIN
+    SELECT @CheckMasterID = ISNULL(MAX(Check_Master_ID), 0) + 1 FROM [Check_Master];
+    SELECT @CheckMasterID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_AddNew_CheckDetails]
+    @CheckDetailsID int,
+    @CheckMasterNo int,
+    @CheckNo nvarchar(255),
+    @ChekStatus int,
+    @Notes nvarchar(255)
+AS
+BEGIN
+    IF EXISTS (SELECT 1 FROM Check_Details WHERE Check_Master_No = @CheckMasterNo AND Check_No = @CheckNo)
+        RETURN -1;
+    INSERT INTO Check_Details (Check_Details_ID, Check_Master_No, Check_No, Chek_Status, Notes)
+    VALUES (@CheckDetailsID, @CheckMasterNo, @CheckNo, @ChekStatus, @Notes);
+    RETURN 0;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_Update_CheckDetails]
+    @CheckDetailsID int,
+    @CheckMasterNo int,
+    @ChekStatus int,
+    @Notes nvarchar(255)
+AS
+BEGIN
+    UPDATE Check_Details SET Chek_Status = @ChekStatus, Notes = @Notes WHERE Check_Details_ID = @CheckDetailsID AND Check_Master_No = @CheckMasterNo;
+    RETURN 0;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_AddNew_ContractGroup]
+    @CustGroupID int = NULL,
+    @CustGroupName nvarchar(255) = NULL,
+    @CustGroupNameEng nvarchar(255) = NULL,
+    @CustGroupStatus int = NULL,
+    @CustGroupDiscount float = NULL
+AS
+BEGIN
+    IF EXISTS (SELECT 1 FROM [ContractGroups] WHERE Cust_Group_Name = @CustGroupName)
+        RETURN -1;
+    INSERT INTO [ContractGroups] (Cust_Group_ID, Cust_Group_Name, Cust_Group_NameEng, Cust_Group_Status, Cust_Group_Discount)
+    VALUES (@CustGroupID, @CustGroupName, @CustGroupNameEng, @CustGroupStatus, @CustGroupDiscount);
+    RETURN 0;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_Update_ContractGroup]
+    @CustGroupID int = NULL,
+    @CustGroupName nvarchar(255) = NULL,
+    @CustGroupNameEng nvarchar(255) = NULL,
+    @CustGroupStatus int = NULL,
+    @CustGroupDiscount float = NULL
+AS
+BEGIN
+    UPDATE [ContractGroups] SET Cust_Group_Name = @CustGroupName, Cust_Group_NameEng = @CustGroupNameEng, Cust_Group_Status = @CustGroupStatus, Cust_Group_Discount = @CustGroupDiscount
+    WHERE Cust_Group_ID = @CustGroupID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_Delete_ContractGroups]
+    @CustGroupID int = NULL
+AS
+BEGIN
+    DELETE FROM [ContractGroups] WHERE Cust_Group_ID = @CustGroupID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_Select_ContractGroup_ByID]
+    @CustGroupID int = NULL
+AS
+BEGIN
+    SELECT * FROM [ContractGroups] WHERE Cust_Group_ID = @CustGroupID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_SelectAll_ContractGroupInformations]
+AS
+BEGIN
+    SELECT * FROM [ContractGroups] ORDER BY Cust_Group_ID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_GetLastSrl_ContractGroup]
+    @CustGroupID int OUTPUT
+AS
+BEGIN
+    SELECT @CustGroupID = ISNULL(MAX(Cust_Group_ID), 0) + 1 FROM [ContractGroups];
+    SELECT @CustGroupID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_CheckContractGroupChild]
+    @CustGrpID int
+AS
+BEGIN
+    IF EXISTS (SELECT 1 FROM Customers WHERE Cust_Grp_No = @CustGrpID)
+        RETURN 1;
+    RETURN 0;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_AddNew_CustomerGroup]
+    @CustGroupID int = NULL,
+    @CustGroupName nvarchar(255) = NULL,
+    @CustGroupNameEng nvarchar(255) = NULL,
+    @CustGroupStatus int = NULL,
+    @CustGroupDiscount float = NULL,
+    @IsSyriaCust bit = NULL,
+    @CompID int = NULL,
+    @BranchID int = NULL
+AS
+BEGIN
+    IF EXISTS (SELECT 1 FROM [CustomersGroups] WHERE Cust_Group_Name = @CustGroupName AND CompID = @CompID AND BranchID = @BranchID)
+        RETURN -1;
+    INSERT INTO [CustomersGroups] (Cust_Group_ID, Cust_Group_Name, Cust_Group_NameEng, Cust_Group_Status, Cust_Group_Discount, IsSyriaCust, CompID, BranchID)
+    VALUES (@CustGroupID, @CustGroupName, @CustGroupNameEng, @CustGroupStatus, @CustGroupDiscount, @IsSyriaCust, @CompID, @BranchID);
+    RETURN 0;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_Update_CustomerGroup]
+    @CustGroupID int = NULL,
+    @CustGroupName nvarchar(255) = NULL,
+    @CustGroupNameEng nvarchar(255) = NULL,
+    @CustGroupStatus int = NULL,
+    @CustGroupDiscount float = NULL,
+    @IsSyriaCust bit = NULL,
+    @CompID int = NULL,
+    @BranchID int = NULL
+AS
+BEGIN
+    UPDATE [CustomersGroups] SET Cust_Group_Name = @CustGroupName, Cust_Group_NameEng = @CustGroupNameEng, Cust_Group_Status = @CustGroupStatus, Cust_Group_Discount = @CustGroupDiscount, IsSyriaCust = @IsSyriaCust
+    WHERE Cust_Group_ID = @CustGroupID AND CompID = @CompID AND BranchID = @BranchID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_Delete_CustomerGroup]
+    @CustGroupID int = NULL,
+    @CompID int = NULL,
+    @BranchID int = NULL
+AS
+BEGIN
+    DELETE FROM [CustomersGroups] WHERE Cust_Group_ID = @CustGroupID AND CompID = @CompID AND BranchID = @BranchID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_Select_CustomerGroup_ByID]
+    @CustGroupID int = NULL,
+    @CompID int = NULL,
+    @BranchID int = NULL
+AS
+BEGIN
+    SELECT * FROM [CustomersGroups] WHERE Cust_Group_ID = @CustGroupID AND CompID = @CompID AND BranchID = @BranchID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_SelectAll_CustomerGroupInformations]
+    @CompId int,
+    @BranchID int
+AS
+BEGIN
+    SELECT * FROM CustomersGroups WHERE CompID = @CompId AND BranchID = @BranchID ORDER BY Cust_Group_ID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_GetLastSrl_CustomerGroup]
+    @CustGroupID int OUTPUT,
+    @CompID int = NULL,
+    @BranchID int = NULL
+AS
+BEGIN
+    SELECT @CustGroupID = ISNULL(MAX(Cust_Group_ID), 0) + 1 FROM [CustomersGroups] WHERE CompID = @CompID AND BranchID = @BranchID;
+    SELECT @CustGroupID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_CheckCustomerGroupChild]
+    @CustGrpID int,
+    @CompID int,
+    @BranchID int
+AS
+BEGIN
+    IF EXISTS (SELECT 1 FROM [Customers] WHERE Cust_Grp_No = @CustGrpID AND CompID = @CompID AND BranchID = @BranchID)
+        RETURN 1;
+    RETURN 0;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_SelectAll_CustomerGroup_Status]
+AS
+BEGIN
+    SELECT * FROM CustomersGroups_Status ORDER BY CustGrp_Status_ID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_AddNew_Currency]
+    @CurID int = NULL,
+    @CurName nvarchar(255) = NULL,
+    @CurCode nvarchar(50) = NULL,
+    @CurConvertValue float = NULL
+AS
+BEGIN
+    IF EXISTS (SELECT 1 FROM [Currency] WHERE Cur_Name = @CurName)
+        RETURN -1;
+    INSERT INTO [Currency] (Cur_ID, Cur_Name, Cur_Code, Cur_Convert_Value)
+    VALUES (@CurID, @CurName, @CurCode, @CurConvertValue);
+    RETURN 0;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_Update_Currency]
+    @CurID int = NULL,
+    @CurName nvarchar(255) = NULL,
+    @CurCode nvarchar(50) = NULL,
+    @CurConvertValue float = NULL
+AS
+BEGIN
+    UPDATE [Currency] SET Cur_Name = @CurName, Cur_Code = @CurCode, Cur_Convert_Value = @CurConvertValue
+    WHERE Cur_ID = @CurID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_Delete_Currency]
+    @CurID int = NULL
+AS
+BEGIN
+    DELETE FROM [Currency] WHERE Cur_ID = @CurID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_Select_CurrencyInformations_ByID]
+    @CurID int = NULL
+AS
+BEGIN
+    SELECT * FROM [Currency] WHERE Cur_ID = @CurID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_SelectAll_CurrencyInformations]
+AS
+BEGIN
+    SELECT * FROM [Currency] ORDER BY Cur_ID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_GetLastSrl_Crrency]
+    @CurID int OUTPUT
+AS
+BEGIN
+    SELECT @CurID = ISNULL(MAX(Cur_ID), 0) + 1 FROM [Currency];
+    SELECT @CurID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_GetLastSrl_Crrency2]
+    @CurID int OUTPUT
+AS
+BEGIN
+    SELECT @CurID = ISNULL(MAX(CurrencyID), 0) + 1 FROM CurrencySetting;
+    SELECT @CurID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_Select_Currency_CodeInformations]
+AS
+BEGIN
+    SELECT Cur_ID, Cur_Code, Cur_Name, Cur_Convert_Value FROM Currency ORDER BY Cur_ID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_AddNew_Store]
+    @StoreID int = NULL,
+    @StoreAName nvarchar(255) = NULL,
+    @StoreEName nvarchar(255) = NULL,
+    @StoreAddress nvarchar(255) = NULL,
+    @StorePhone1 nvarchar(255) = NULL,
+    @StorePhone2 nvarchar(255) = NULL,
+    @StoreNotes nvarchar(255) = NULL,
+    @SalesStore bit = NULL,
+    @PurchasesStore bit = NULL,
+    @CostAccount nvarchar(255) = NULL,
+    @CompID int = NULL,
+    @BranchNo int = NULL
+AS
+BEGIN
+    IF EXISTS (SELECT 1 FROM [Stores] WHERE Store_AName = @StoreAName AND CompID = @CompID AND BranchNo = @BranchNo)
+        RETURN -1;
+    INSERT INTO [Stores] (Store_ID, Store_AName, Store_EName, Store_Address, Store_Phone1, Store_Phone2, Store_Notes, SalesStore, PurchasesStore, CostAccount, CompID, BranchNo)
+    VALUES (@StoreID, @StoreAName, @StoreEName, @StoreAddress, @StorePhone1, @StorePhone2, @StoreNotes, @SalesStore, @PurchasesStore, @CostAccount, @CompID, @BranchNo);
+    RETURN 1;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_Update_Store]
+    @StoreID int = NULL,
+    @StoreAName nvarchar(255) = NULL,
+    @StoreEName nvarchar(255) = NULL,
+    @StoreAddress nvarchar(255) = NULL,
+    @StorePhone1 nvarchar(255) = NULL,
+    @StorePhone2 nvarchar(255) = NULL,
+    @StoreNotes nvarchar(255) = NULL,
+    @SalesStore bit = NULL,
+    @PurchasesStore bit = NULL,
+    @CostAccount nvarchar(255) = NULL,
+    @CompID int = NULL,
+    @BranchNo int = NULL
+AS
+BEGIN
+    UPDATE [Stores] SET Store_AName = @StoreAName, Store_EName = @StoreEName, Store_Address = @StoreAddress, Store_Phone1 = @StorePhone1, Store_Phone2 = @StorePhone2, Store_Notes = @StoreNotes, SalesStore = @SalesStore, PurchasesStore = @PurchasesStore, CostAccount = @CostAccount
+    WHERE Store_ID = @StoreID AND CompID = @CompID AND BranchNo = @BranchNo;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_Delete_Store]
+    @StoreID int,
+    @CompID int,
+    @BranchNo int
+AS
+BEGIN
+    DELETE FROM Stores WHERE Store_ID = @StoreID AND CompID = @CompID AND BranchNo = @BranchNo;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_Select_StoreInformations_ByID]
+    @CompID int,
+    @BranchID int,
+    @StoreID int
+AS
+BEGIN
+    SELECT * FROM Stores WHERE Store_ID = @StoreID AND CompID = @CompID AND BranchNo = @BranchID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_SelectAll_StoreInformations]
+    @CompID int,
+    @BranchID int
+AS
+BEGIN
+    SELECT * FROM Stores WHERE CompID = @CompID AND BranchNo = @BranchID ORDER BY Store_ID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_GetLastSrl_Store]
+    @StoreID int OUTPUT,
+    @CompID int,
+    @BranchID int
+AS
+BEGIN
+    SELECT @StoreID = ISNULL(MAX(Store_ID), 0) + 1 FROM Stores WHERE CompID = @CompID AND BranchNo = @BranchID;
+    SELECT @StoreID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_CheckStoreChild]
+    @StoreNo int
+AS
+BEGIN
+    IF EXISTS (SELECT 1 FROM [MultiStoreQuantity] WHERE StoreNo = @StoreNo)
+        RETURN 1;
+    RETURN 0;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_AddNew_Supplier]
+    @SupID int = NULL,
+    @SupName nvarchar(255) = NULL,
+    @SupAddress nvarchar(255) = NULL,
+    @SupPhone1 nvarchar(255) = NULL,
+    @SupPhone2 nvarchar(255) = NULL,
+    @SupFax nvarchar(255) = NULL,
+    @SupEmail nvarchar(255) = NULL,
+    @Notes nvarchar(255) = NULL,
+    @ContactName nvarchar(255) = NULL,
+    @ContactSSN nvarchar(255) = NULL,
+    @ContactMobile nvarchar(255) = NULL,
+    @ContactEmail nvarchar(255) = NULL,
+    @Sup_UnderTax bit = NULL,
+    @Sup_TaxNumber nvarchar(255) = NULL,
+    @DebtRoof float = NULL,
+    @DebtCount int = NULL,
+    @ShowUnbiddenValue int = NULL,
+    @CompID int = NULL,
+    @BranchID int = NULL,
+    @AccSupId nvarchar(255)
+AS
+BEGIN
+    IF EXISTS (SELECT 1 FROM [Suppliers] WHERE Sup_Name = @SupName AND CompID = @CompID AND BranchID = @BranchID)
+        RETURN -1;
+    INSERT INTO [Suppliers] (Sup_ID, Sup_Name, Sup_Address, Sup_Phone1, Sup_Phone2, Sup_Fax, Sup_Email, Notes, Contact_Name, Contact_SSN, Contact_Mobile, Contact_Email, Sup_UnderTax, Sup_TaxNumber, DebtRoof, DebtCount, ShowUnbiddenValue, CompID, BranchID)
+    VALUES (@SupID, @SupName, @SupAddress, @SupPhone1, @SupPhone2, @SupFax, @SupEmail, @Notes, @ContactName, @ContactSSN, @ContactMobile, @ContactEmail, @Sup_UnderTax, @Sup_TaxNumber, @DebtRoof, @DebtCount, @ShowUnbiddenValue, @CompID, @BranchID);
+    RETURN 0;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_Update_Supplier]
+    @SupID int = NULL,
+    @SupName nvarchar(255) = NULL,
+    @SupAddress nvarchar(255) = NULL,
+    @SupPhone1 nvarchar(255) = NULL,
+    @SupPhone2 nvarchar(255) = NULL,
+    @SupFax nvarchar(255) = NULL,
+    @SupEmail nvarchar(255) = NULL,
+    @Notes nvarchar(255) = NULL,
+    @ContactName nvarchar(255) = NULL,
+    @ContactSSN nvarchar(255) = NULL,
+    @ContactMobile nvarchar(255) = NULL,
+    @ContactEmail nvarchar(255) = NULL,
+    @Sup_UnderTax bit = NULL,
+    @Sup_TaxNumber nvarchar(255) = NULL,
+    @DebtRoof float = NULL,
+    @DebtCount int = NULL,
+    @ShowUnbiddenValue int = NULL,
+    @CompID int = NULL,
+    @BranchID int = NULL
+AS
+BEGIN
+    UPDATE [Suppliers] SET Sup_Name = @SupName, Sup_Address = @SupAddress, Sup_Phone1 = @SupPhone1, Sup_Phone2 = @SupPhone2, Sup_Fax = @SupFax, Sup_Email = @SupEmail, Notes = @Notes, Contact_Name = @ContactName, Contact_SSN = @ContactSSN, Contact_Mobile = @ContactMobile, Contact_Email = @ContactEmail, Sup_UnderTax = @Sup_UnderTax, Sup_TaxNumber = @Sup_TaxNumber, DebtRoof = @DebtRoof, DebtCount = @DebtCount, ShowUnbiddenValue = @ShowUnbiddenValue
+    WHERE Sup_ID = @SupID AND CompID = @CompID AND BranchID = @BranchID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_Delete_Supplier]
+    @CompID int,
+    @BranchNo int,
+    @SupID int
+AS
+BEGIN
+    DELETE FROM Suppliers WHERE Sup_ID = @SupID AND CompID = @CompID AND BranchID = @BranchNo;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_Select_SupplierInformations_ByID]
+    @CompID int,
+    @BranchNo int,
+    @SupID int
+AS
+BEGIN
+    SELECT * FROM Suppliers WHERE Sup_ID = @SupID AND CompID = @CompID AND BranchID = @BranchNo;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_AddNew_GroupBilliard_Table]
+    @R_RoomID int = NULL,
+    @GroupName nvarchar(255) = NULL,
+    @GroupBarcode nvarchar(255) = NULL,
+    @R_ImageTable nvarchar(255) = NULL
+AS
+BEGIN
+    IF EXISTS (SELECT 1 FROM [GroupBilliards_Table] WHERE GroupName = @GroupName)
+        RETURN -1;
+    INSERT INTO [GroupBilliards_Table] (R_RoomID, GroupName, GroupBarcode, R_ImageTable)
+    VALUES (@R_RoomID, @GroupName, @GroupBarcode, @R_ImageTable);
+    RETURN 1;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_Update_GroupBilliard_Table]
+    @R_RoomID int = NULL,
+    @GroupName nvarchar(255) = NULL,
+    @GroupBarcode nvarchar(255) = NULL,
+    @R_ImageTable nvarchar(255) = NULL
+AS
+BEGIN
+    UPDATE [GroupBilliards_Table] SET GroupName = @GroupName, GroupBarcode = @GroupBarcode, R_ImageTable = @R_ImageTable
+    WHERE R_RoomID = @R_RoomID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_AddNew_PointInformation]
+    @PointAName nvarchar(255) = NULL,
+    @PointEName nvarchar(255) = NULL,
+    @PointStatus int = NULL
+AS
+BEGIN
+    IF EXISTS (SELECT 1 FROM [PointInformation] WHERE Point_AName = @PointAName)
+        RETURN -1;
+    DECLARE @PointID int;
+    SELECT @PointID = ISNULL(MAX(Point_ID), 0) + 1 FROM [PointInformation];
+    INSERT INTO [PointInformation] (Point_ID, Point_AName, Point_EName, Point_Status)
+    VALUES (@PointID, @PointAName, @PointEName, @PointStatus);
+    RETURN 0;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_Update_PointInformation]
+    @PointID int = NULL,
+    @PointAName nvarchar(255) = NULL,
+    @PointEName nvarchar(255) = NULL,
+    @PointStatus int = NULL
+AS
+BEGIN
+    UPDATE [PointInformation] SET Point_AName = @PointAName, Point_EName = @PointEName, Point_Status = @PointStatus
+    WHERE Point_ID = @PointID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_Delete_PointInformation]
+    @PointID int = NULL
+AS
+BEGIN
+    DELETE FROM [PointInformation] WHERE Point_ID = @PointID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_AddNew_IncomingVoucher_Master]
+    @IncomVouchMSrl int = NULL,
+    @StoreNo int = NULL,
+    @UserNo int = NULL,
+    @IncomVouchDate datetime = NULL,
+    @@Notes nvarchar(255) = NULL
+AS
+BEGIN
+    DECLARE @IncomVouchMID int;
+    SELECT @IncomVouchMID = ISNULL(MAX(IncomVouch_M_ID), 0) + 1 FROM [IncomingVoucher_Master];
+    INSERT INTO [IncomingVoucher_Master] (IncomVouch_M_ID, IncomVouch_M_Srl, Store_No, User_No, IncomVouch_Date, Notes)
+    VALUES (@IncomVouchMID, @IncomVouchMSrl, @StoreNo, @UserNo, @IncomVouchDate, @@Notes);
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_Update_IncomingVoucher_Master]
+    @IncomVouchMID int = NULL,
+    @StoreNo int = NULL,
+    @UserNo int = NULL,
+    @IncomVouchDate datetime = NULL,
+    @@Notes nvarchar(255) = NULL
+AS
+BEGIN
+    UPDATE [IncomingVoucher_Master] SET Store_No = @StoreNo, User_No = @UserNo, IncomVouch_Date = @IncomVouchDate, Notes = @@Notes
+    WHERE IncomVouch_M_ID = @IncomVouchMID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_Delete_IncomingVoucher_Master]
+    @IncomVouchMID int = NULL
+AS
+BEGIN
+    DELETE FROM [IncomingVoucher_Master] WHERE IncomVouch_M_ID = @IncomVouchMID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_AddNew_IncomingVoucher_Detail]
+    @IncomVouchMNo int = NULL,
+    @ProductNo int = NULL,
+    @ProductQnty float = NULL,
+    @ProductPrice float = NULL,
+    @ProductTotalPrice float = NULL,
+    @ProductExpireDate datetime = NULL
+AS
+BEGIN
+    DECLARE @IncomVouchDID int;
+    SELECT @IncomVouchDID = ISNULL(MAX(IncomVouch_D_ID), 0) + 1 FROM [IncomingVoucher_Detail];
+    INSERT INTO [IncomingVoucher_Detail] (IncomVouch_D_ID, IncomVouch_M_No, Product_No, Product_Qnty, Product_Price, Product_Total_Price, Product_Expire_Date)
+    VALUES (@IncomVouchDID, @IncomVouchMNo, @ProductNo, @ProductQnty, @ProductPrice, @ProductTotalPrice, @ProductExpireDate);
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_Update_IncomingVoucher_Detail]
+    @IncomVouchDID int = NULL,
+    @IncomVouchMNo int = NULL,
+    @ProductNo int = NULL,
+    @ProductQnty float = NULL,
+    @ProductPrice float = NULL,
+    @ProductTotalPrice float = NULL,
+    @ProductExpireDate datetime = NULL
+AS
+BEGIN
+    UPDATE [IncomingVoucher_Detail] SET IncomVouch_M_No = @IncomVouchMNo, Product_No = @ProductNo, Product_Qnty = @ProductQnty, Product_Price = @ProductPrice, Product_Total_Price = @ProductTotalPrice, Product_Expire_Date = @ProductExpireDate
+    WHERE IncomVouch_D_ID = @IncomVouchDID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_Delete_IncomingVoucher_Detail]
+    @IncomVouchDID int = NULL
+AS
+BEGIN
+    DELETE FROM [IncomingVoucher_Detail] WHERE IncomVouch_D_ID = @IncomVouchDID;
+END
+
+GO
+CREATE PROCEDURE [dbo].[SP_Select_IncomVouch_M_Information]
+AS
+BEGIN
+    SELECT * FROM IncomingVoucher_Master ORDER BY IncomVouch_M_ID;
+END
+
+GO
