@@ -2245,6 +2245,26 @@ CREATE TABLE [dbo].[VisitDay] (
     [Wednesday] nvarchar(255) NULL
 );
 GO
+CREATE TABLE [dbo].[Test_SalesView] (
+    [id] bigint NULL DEFAULT 0,
+    [Outlet_ID] nvarchar(255) NULL,
+    [branch_id] nvarchar(255) NULL,
+    [trans_date] nvarchar(10) NULL,
+    [trans_time] nvarchar(8) NULL,
+    [receipt_number] int NULL DEFAULT 0,
+    [item_code] nvarchar(50) NULL,
+    [Barcode] nvarchar(50) NULL,
+    [item_description] nvarchar(255) NULL,
+    [quantity] float NULL DEFAULT 0,
+    [unit_price] float NULL DEFAULT 0,
+    [Total_Amount] float NULL DEFAULT 0,
+    [Tax] float NULL DEFAULT 0,
+    [beneficiary_id] nvarchar(50) NULL,
+    [payment_method] nvarchar(50) NULL,
+    [Packaging] nvarchar(255) NULL,
+    [Discount] float NULL DEFAULT 0
+);
+GO
 CREATE TABLE [dbo].[ActiveGroups] (
     [ActiveGroup_ID] int NULL DEFAULT 0,
     [ActiveGroup_AName] nvarchar(255) NULL,
@@ -2391,6 +2411,182 @@ CREATE TABLE [dbo].[Transfers] (
     [BranchID] int NULL DEFAULT 0
 );
 
+GO
+
+-- dbo.Split: the pieces of a delimited list, one row each in column items
+-- (Flavors.vb and RestDataAcces.vb read the ExtraLevel lists of flavour ids through it).
+CREATE FUNCTION [dbo].[Split] (@String nvarchar(max), @Delimiter nvarchar(10))
+RETURNS @Result TABLE (items nvarchar(4000))
+AS
+BEGIN
+    DECLARE @Pos int;
+    DECLARE @Piece nvarchar(4000);
+    IF @String IS NULL RETURN;
+    SET @Pos = CHARINDEX(@Delimiter, @String);
+    WHILE @Pos > 0
+    BEGIN
+        SET @Piece = LEFT(@String, @Pos - 1);
+        IF LEN(@Piece) > 0 INSERT INTO @Result (items) VALUES (@Piece);
+        SET @String = SUBSTRING(@String, @Pos + LEN(@Delimiter), LEN(@String));
+        SET @Pos = CHARINDEX(@Delimiter, @String);
+    END
+    IF LEN(@String) > 0 INSERT INTO @Result (items) VALUES (@String);
+    RETURN;
+END
+GO
+-- Orders shown on order screen 1 (frm_OrderSecreen1X), invoices and open table orders.
+CREATE FUNCTION [dbo].[GetScreenOrder1WithTables] (@BranchNo int, @FromDate datetime, @ToDate datetime)
+RETURNS TABLE
+AS
+RETURN (
+    SELECT m.Invoice_No, m.Sell_Time, m.Order_Type_No, c.Cust_Name, 0 AS IsTable, m.Invoice_No AS TableNo,
+           0 AS StatusType, m.ReturnToOrderScreen1, m.point_No, m.Branch_No
+    FROM MasterInvoice m LEFT OUTER JOIN Customers c ON c.Cust_ID = m.Customer_No
+    WHERE m.Sell_Time BETWEEN @FromDate AND @ToDate
+    UNION ALL
+    SELECT t.Order_No AS Invoice_No, MAX(t.Sell_Time) AS Sell_Time, 1 AS Order_Type_No, MAX(t.CustomerName) AS Cust_Name, 1 AS IsTable,
+           t.Table_No AS TableNo, MAX(t.StatusType) AS StatusType, MAX(CAST(t.ReturnToOrderScreen1 AS int)) AS ReturnToOrderScreen1, 0 AS point_No, 0 AS Branch_No
+    FROM TempSlaveTable t
+    WHERE t.Sell_Time BETWEEN @FromDate AND @ToDate
+    GROUP BY t.Order_No, t.Table_No
+)
+GO
+-- Orders shown on order screen 1 when the program runs without tables: invoices only.
+CREATE FUNCTION [dbo].[GetScreenOrder1WithOutTables] (@BranchNo int, @FromDate datetime, @ToDate datetime)
+RETURNS TABLE
+AS
+RETURN (
+    SELECT m.Invoice_No, m.Sell_Time, m.Order_Type_No, c.Cust_Name, 0 AS IsTable, m.Invoice_No AS TableNo,
+           0 AS StatusType, m.ReturnToOrderScreen1, m.point_No, m.Branch_No
+    FROM MasterInvoice m LEFT OUTER JOIN Customers c ON c.Cust_ID = m.Customer_No
+    WHERE m.Sell_Time BETWEEN @FromDate AND @ToDate
+)
+GO
+-- Orders shown on order screen 4 (frm_OrderSecreen4X), invoices and open table orders.
+CREATE FUNCTION [dbo].[GetScreenOrder4WithTables] (@BranchNo int, @FromDate datetime, @ToDate datetime)
+RETURNS TABLE
+AS
+RETURN (
+    SELECT m.Invoice_No, m.Sell_Time, m.Order_Type_No, c.Cust_Name, 0 AS IsTable, m.Invoice_No AS TableNo,
+           0 AS StatusType, m.ReturnToOrderScreen4, m.point_No, m.Branch_No
+    FROM MasterInvoice m LEFT OUTER JOIN Customers c ON c.Cust_ID = m.Customer_No
+    WHERE m.Sell_Time BETWEEN @FromDate AND @ToDate
+    UNION ALL
+    SELECT t.Order_No AS Invoice_No, MAX(t.Sell_Time) AS Sell_Time, 1 AS Order_Type_No, MAX(t.CustomerName) AS Cust_Name, 1 AS IsTable,
+           t.Table_No AS TableNo, MAX(t.StatusType) AS StatusType, MAX(CAST(t.ReturnToOrderScreen4 AS int)) AS ReturnToOrderScreen4, 0 AS point_No, 0 AS Branch_No
+    FROM TempSlaveTable t
+    WHERE t.Sell_Time BETWEEN @FromDate AND @ToDate
+    GROUP BY t.Order_No, t.Table_No
+)
+GO
+-- Orders shown on order screen 4 when the program runs without tables: invoices only.
+CREATE FUNCTION [dbo].[GetScreenOrder4WithOutTables] (@BranchNo int, @FromDate datetime, @ToDate datetime)
+RETURNS TABLE
+AS
+RETURN (
+    SELECT m.Invoice_No, m.Sell_Time, m.Order_Type_No, c.Cust_Name, 0 AS IsTable, m.Invoice_No AS TableNo,
+           0 AS StatusType, m.ReturnToOrderScreen4, m.point_No, m.Branch_No
+    FROM MasterInvoice m LEFT OUTER JOIN Customers c ON c.Cust_ID = m.Customer_No
+    WHERE m.Sell_Time BETWEEN @FromDate AND @ToDate
+)
+GO
+-- Orders shown on order screen 5 (frm_OrderSecreen5X), invoices and open table orders.
+CREATE FUNCTION [dbo].[GetScreenOrder5WithTables] (@BranchNo int, @FromDate datetime, @ToDate datetime)
+RETURNS TABLE
+AS
+RETURN (
+    SELECT m.Invoice_No, m.Sell_Time, m.Order_Type_No, c.Cust_Name, 0 AS IsTable, m.Invoice_No AS TableNo,
+           0 AS StatusType, m.ReturnToOrderScreen5, m.point_No, m.Branch_No
+    FROM MasterInvoice m LEFT OUTER JOIN Customers c ON c.Cust_ID = m.Customer_No
+    WHERE m.Sell_Time BETWEEN @FromDate AND @ToDate
+    UNION ALL
+    SELECT t.Order_No AS Invoice_No, MAX(t.Sell_Time) AS Sell_Time, 1 AS Order_Type_No, MAX(t.CustomerName) AS Cust_Name, 1 AS IsTable,
+           t.Table_No AS TableNo, MAX(t.StatusType) AS StatusType, MAX(CAST(t.ReturnToOrderScreen5 AS int)) AS ReturnToOrderScreen5, 0 AS point_No, 0 AS Branch_No
+    FROM TempSlaveTable t
+    WHERE t.Sell_Time BETWEEN @FromDate AND @ToDate
+    GROUP BY t.Order_No, t.Table_No
+)
+GO
+-- Orders shown on order screen 5 when the program runs without tables: invoices only.
+CREATE FUNCTION [dbo].[GetScreenOrder5WithOutTables] (@BranchNo int, @FromDate datetime, @ToDate datetime)
+RETURNS TABLE
+AS
+RETURN (
+    SELECT m.Invoice_No, m.Sell_Time, m.Order_Type_No, c.Cust_Name, 0 AS IsTable, m.Invoice_No AS TableNo,
+           0 AS StatusType, m.ReturnToOrderScreen5, m.point_No, m.Branch_No
+    FROM MasterInvoice m LEFT OUTER JOIN Customers c ON c.Cust_ID = m.Customer_No
+    WHERE m.Sell_Time BETWEEN @FromDate AND @ToDate
+)
+GO
+-- Orders shown on order screen 6 (frm_OrderSecreen6X), invoices and open table orders.
+CREATE FUNCTION [dbo].[GetScreenOrder6WithTables] (@BranchNo int, @FromDate datetime, @ToDate datetime)
+RETURNS TABLE
+AS
+RETURN (
+    SELECT m.Invoice_No, m.Sell_Time, m.Order_Type_No, c.Cust_Name, 0 AS IsTable, m.Invoice_No AS TableNo,
+           0 AS StatusType, m.ReturnToOrderScreen6, m.point_No, m.Branch_No
+    FROM MasterInvoice m LEFT OUTER JOIN Customers c ON c.Cust_ID = m.Customer_No
+    WHERE m.Sell_Time BETWEEN @FromDate AND @ToDate
+    UNION ALL
+    SELECT t.Order_No AS Invoice_No, MAX(t.Sell_Time) AS Sell_Time, 1 AS Order_Type_No, MAX(t.CustomerName) AS Cust_Name, 1 AS IsTable,
+           t.Table_No AS TableNo, MAX(t.StatusType) AS StatusType, MAX(CAST(t.ReturnToOrderScreen6 AS int)) AS ReturnToOrderScreen6, 0 AS point_No, 0 AS Branch_No
+    FROM TempSlaveTable t
+    WHERE t.Sell_Time BETWEEN @FromDate AND @ToDate
+    GROUP BY t.Order_No, t.Table_No
+)
+GO
+-- Orders shown on order screen 6 when the program runs without tables: invoices only.
+CREATE FUNCTION [dbo].[GetScreenOrder6WithOutTables] (@BranchNo int, @FromDate datetime, @ToDate datetime)
+RETURNS TABLE
+AS
+RETURN (
+    SELECT m.Invoice_No, m.Sell_Time, m.Order_Type_No, c.Cust_Name, 0 AS IsTable, m.Invoice_No AS TableNo,
+           0 AS StatusType, m.ReturnToOrderScreen6, m.point_No, m.Branch_No
+    FROM MasterInvoice m LEFT OUTER JOIN Customers c ON c.Cust_ID = m.Customer_No
+    WHERE m.Sell_Time BETWEEN @FromDate AND @ToDate
+)
+GO
+
+-- Sales lines in the form the head office's Test_SalesView takes them (RestDataAcces):
+-- dates as yyyy.mm.dd text and times as hh:mi:ss text, so CONVERT(..., 102) reads them back;
+-- Outlet_ID and branch_id are the local branch's CompNote and BranchNote.
+CREATE VIEW [dbo].[Test_Sales_View]
+AS
+SELECT ROW_NUMBER() OVER (ORDER BY m.Sell_Time, s.Inv_No, s.IndexRow) AS ID,
+       b.CompNote AS Outlet_ID, b.BranchNote AS branch_id,
+       CONVERT(nvarchar(10), m.Sell_Date, 102) AS trans_date,
+       CONVERT(nvarchar(8), m.Sell_Time, 108) AS trans_time,
+       m.Invoice_No AS receipt_number, p.P_ID AS item_code, s.Item_Barcode AS Barcode,
+       s.Ptoducts_Desc AS item_description, s.Qty AS quantity, s.Sell_Price AS unit_price,
+       s.Qty * s.Sell_Price * (1 - ISNULL(s.Discount_Per, 0)) * (1 + ISNULL(s.Tax_Per, 0)) AS Total_Amount,
+       s.Qty * s.Sell_Price * (1 - ISNULL(s.Discount_Per, 0)) * ISNULL(s.Tax_Per, 0) AS Tax,
+       m.Customer_No AS beneficiary_id, pt.EDesc AS payment_method, u.Unit_EDesc AS Packaging,
+       s.Discount_Per AS Discount
+FROM MasterInvoice m
+INNER JOIN SlaveInv s ON s.Inv_No = m.Invoice_No AND s.POSNo = m.point_No AND s.BranchNo = m.Branch_No
+LEFT OUTER JOIN Products p ON p.P_Barcode = s.Item_Barcode AND p.BranchID = m.Branch_No
+LEFT OUTER JOIN Units u ON u.Unit_ID = p.P_Unit_No
+LEFT OUTER JOIN PaymentsTypes pt ON pt.Pymnt_Type_ID = m.payment_type_No
+CROSS JOIN (SELECT TOP 1 CompNote, BranchNote FROM Branchs ORDER BY LocalBranch DESC, BranchNo) b
+GO
+-- Held (not yet paid) order lines in the same form as Test_Sales_View.
+CREATE VIEW [dbo].[Test_Hold_View]
+AS
+SELECT ROW_NUMBER() OVER (ORDER BY h.HoldTime, t.Table_No, t.IndexRow) AS id,
+       b.CompNote AS Outlet_ID, b.BranchNote AS branch_id,
+       CONVERT(nvarchar(10), h.HoldTime, 102) AS trans_date,
+       CONVERT(nvarchar(8), h.HoldTime, 108) AS trans_time,
+       h.Hold_Number AS receipt_number, p.P_ID AS item_code, t.Item_Barcode AS Barcode,
+       t.Ptoducts_Desc AS item_description, t.Qty AS quantity, t.Sell_Price AS unit_price,
+       t.Qty * t.Sell_Price * (1 - ISNULL(t.Discount_Per, 0)) * (1 + ISNULL(t.Tax_Per, 0)) AS Total_Amount,
+       t.Qty * t.Sell_Price * (1 - ISNULL(t.Discount_Per, 0)) * ISNULL(t.Tax_Per, 0) AS Tax,
+       h.CustomerID AS beneficiary_id, N'Hold' AS payment_method, u.Unit_EDesc AS Packaging,
+       t.Discount_Per AS Discount
+FROM Hold_Table h
+INNER JOIN SlaveTable t ON t.Table_No = h.Hold_Number AND t.BranchID = h.BranchID
+LEFT OUTER JOIN Products p ON p.P_Barcode = t.Item_Barcode AND p.BranchID = h.BranchID
+LEFT OUTER JOIN Units u ON u.Unit_ID = p.P_Unit_No
+CROSS JOIN (SELECT TOP 1 CompNote, BranchNote FROM Branchs ORDER BY LocalBranch DESC, BranchNo) b
 GO
 
 CREATE PROCEDURE [dbo].[SP_AddNew_Unit]
