@@ -2589,6 +2589,48 @@ LEFT OUTER JOIN Units u ON u.Unit_ID = p.P_Unit_No
 CROSS JOIN (SELECT TOP 1 CompNote, BranchNote FROM Branchs ORDER BY LocalBranch DESC, BranchNo) b
 GO
 
+-- Rows a new database needs. Company 1, branch 1, point 1 are what the login screen falls back
+-- to (frm_Login: CompID 1 when Company_Informations is empty); the Branchs row itself is written
+-- by SP_InsertData from the wizard's values. AuthorityToUseTheProgram stays empty, as in a
+-- fresh install.
+DECLARE @i int;
+SET @i = 1;
+WHILE @i <= 264
+BEGIN
+    -- ProgramSettingsDataAcces.GetAllSettings reads Status by position (ID order) for point 1
+    -- and loops until point 1 has rows; AddPoints_Informations copies these rows to new points.
+    INSERT INTO SettingsProgram (PointNumber, ID, Description, Status, Password, CompID, BranchID)
+    VALUES (1, @i, N'Setting ' + CAST(@i AS nvarchar(10)), N'0', NULL, 1, 1);
+    SET @i = @i + 1;
+END
+INSERT INTO PaymentsTypes (Pymnt_Type_ID, ADesc, EDesc, CompID, BranchID) VALUES
+ (1, N'نقدي', N'Cash', 1, 1), (2, N'نقدي 2', N'Cash 2', 1, 1), (3, N'فيزا', N'Visa', 1, 1), (4, N'ماستر', N'Master', 1, 1),
+ (5, N'شيك', N'Cheque', 1, 1), (6, N'قسيمة هدية', N'Gift', 1, 1), (7, N'آجل', N'Credit', 1, 1), (8, N'متعدد', N'Multi', 1, 1),
+ (9, N'معفى من الضريبة', N'Tax Free', 1, 1), (10, N'أمريكان إكسبريس', N'American Express', 1, 1), (11, N'قسائم الغذاء', N'Food Stamp', 1, 1),
+ (12, N'ديسكفر', N'Discover Card', 1, 1), (13, N'نقاط', N'Points', 1, 1);
+INSERT INTO OrderType (No, ADesc, EDesc) VALUES (1, N'سفري', N'Takeaway'), (2, N'طلب من السيارة', N'Drive Thru'), (3, N'توصيل', N'Delivery'), (4, N'طلب إلكتروني', N'API');
+INSERT INTO UserGroups (UserGroup_ID, UserGroup_ADesc, UserGroup_EDesc, CompID, BranchID) VALUES (1, N'مدير', N'Admin', 1, 1), (2, N'كاشير', N'Cashier', 1, 1);
+INSERT INTO Users (Users_ID, User_Login_Name, User_Full_Name, User_Pw, User_Group_No, User_Status, Language_ID, CompID, BranchID)
+VALUES (1, N'admin', N'Admin', N'123', 1, 1, 1, 1, 1);
+INSERT INTO UserPremissions (User_ID, CompID, BranchID, AllowOpenCash, AllowStaffOperation, AllowSampleOperation, AllowReturnProductOperation,
+    AllowWastedOperation, AllowDiscounOperation, AllowPrintInvoice, AllowPremissionsEdit, AllowPremissionDelete, AllowPremissionAdd,
+    AllowReceiptVouchaers, AllowAddNewItem, AllowPrintProforma, AllowChangePrice, AllowEDitPriceCustomer, AllowChangeSalePrice, ChangeTotal,
+    PrintGiftVoucher, AddIssues, AddPurchases, AddReceipts, AddReturnPurchases, AddTransfer, PrintBarcode, GetBackup, OperSalesReport,
+    ChangePermitions, AllowManufacturingQty, Gifts, ReceivablesSales, ShowStoreSale, ShowProducts, AllowTaxFree, OnlyReturnProcess, MaxDiscoun_Per)
+VALUES (1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 0, N'100');
+INSERT INTO Customers (Cust_ID, Cust_Name, Cust_Grp_No, Cust_Status_No, CompID, BranchID, Register_Date) VALUES (1, N'Cash customer', 1, 1, 1, 1, GETDATE());
+INSERT INTO CustomersGroups (Cust_Group_ID, Cust_Group_Name, Cust_Group_NameEng, Cust_Group_Status, Cust_Group_Discount, CompID, BranchID) VALUES (1, N'عام', N'General', 1, 0, 1, 1);
+INSERT INTO CustomersGroups_Status (CustGrp_Status_ID, CustGrp_Status_Desc, CompID, BranchID) VALUES (1, N'Active', 1, 1), (2, N'Inactive', 1, 1);
+INSERT INTO Stores (Store_ID, Store_AName, Store_EName, SalesStore, PurchasesStore, BranchNo, BranchID, CompID) VALUES (1, N'المخزن الرئيسي', N'Main store', 1, 1, 1, 1, 1);
+INSERT INTO Units (Unit_ID, Unit_ADesc, Unit_EDesc, CompID, BranchID) VALUES (1, N'حبة', N'Piece', 1, 1);
+INSERT INTO Tax (Tax_ID, TaxARDesc, TAXEnDesc, Tax_Value, NORSANIAActive, CompID, BranchID) VALUES (1, N'بدون ضريبة', N'No tax', 0, 1, 1, 1);
+INSERT INTO TaxTypes (Tax_ID, Tax_Value, Tax_Desc) VALUES (1, 0, N'No tax');
+INSERT INTO Language (ID, InterfaceLanguage, CompID, BranchID) VALUES (1, 1, 1, 1);
+INSERT INTO PriceType (Price_ID, PriceDecAr, PriceDecEn) VALUES (1, N'سعر 1', N'Price 1'), (2, N'سعر 2', N'Price 2'), (3, N'سعر 3', N'Price 3');
+INSERT INTO PurchaseType (TypeID, PurchaseDescAr, PurchaseDescEn) VALUES (1, N'نقدي', N'Cash'), (2, N'آجل', N'Credit');
+INSERT INTO MasterWS_Type (MasterWS_ID, Desc_Arabic, Desc_English) VALUES (1, N'تالف', N'Wasted'), (2, N'عينة', N'Sample');
+GO
+
 CREATE PROCEDURE [dbo].[SP_AddNew_Unit]
     @UnitID int = NULL,
     @UnitADesc nvarchar(255) = NULL,
@@ -3704,4 +3746,483 @@ BEGIN
     SELECT * FROM IncomingVoucher_Master ORDER BY IncomVouch_M_ID;
 END
 
+GO
+
+-- First-run wizard (frm_DbName -> Branchs.InsertData): the local branch row. The wizard passes
+-- the business kind ("superdemo"/"restdemo") as @DBName and the new database's name as @CompNote.
+CREATE PROCEDURE [dbo].[SP_InsertData]
+    @DBName nvarchar(255) = NULL,
+    @ComputerName nvarchar(255) = NULL,
+    @CompNote nvarchar(255) = NULL,
+    @IPAdress nvarchar(255) = NULL
+AS
+BEGIN
+    DELETE FROM Branchs WHERE CompID = 1 AND BranchNo = 1;
+    INSERT INTO Branchs (BranchNo, CompID, BranchNameAr, BranchNameEn, BranchNote, CompNote, DBName, IPAdress, LocalBranch,
+                         BranchType, SalesStore, PurchasesStore, AdmainPoint, AlterNativePoint, IsConnected)
+    VALUES (1, 1, @ComputerName, @ComputerName, N'1', @CompNote, @DBName, @IPAdress, 1, 1, 1, 1, 1, 1, 0);
+END
+GO
+-- Customers (CustomerData): RETURN 0 saved, -1 the name is already used.
+CREATE PROCEDURE [dbo].[SP_AddNew_Customer]
+    @CustID int = NULL, @CustGrpNo int = NULL, @CustSSN nvarchar(255) = NULL, @CustName nvarchar(255) = NULL,
+    @CustPhone nvarchar(255) = NULL, @CustFax nvarchar(255) = NULL, @CustAddress nvarchar(255) = NULL, @CustEmail nvarchar(255) = NULL,
+    @Notes nvarchar(255) = NULL, @ContactPerson nvarchar(255) = NULL, @ContactSSN nvarchar(255) = NULL, @ContactMobile nvarchar(255) = NULL,
+    @ContactEmail nvarchar(255) = NULL, @CustMax float = NULL, @CustStatusNo int = NULL, @Discount float = NULL, @CustPayType int = NULL,
+    @NeedStamp bit = NULL, @TaxType int = NULL, @PriceType int = NULL, @ClientID int = NULL, @RegisterDate datetime = NULL,
+    @PointsCard nvarchar(255) = NULL, @StartDate datetime = NULL, @EndDate datetime = NULL, @CustPhone2 nvarchar(255) = NULL,
+    @CityID int = NULL, @RegionID int = NULL, @BranchID int = NULL, @ExpirationCard nvarchar(255) = NULL, @CVV2 nvarchar(255) = NULL,
+    @country int = NULL, @ZIP_ID int = NULL, @ApiVendorId int = NULL, @BranchIDCallCenter int = NULL, @CompID int = NULL,
+    @PWD nvarchar(255) = NULL, @CustLang int = NULL
+AS
+BEGIN
+    IF EXISTS (SELECT 1 FROM Customers WHERE Cust_Name = @CustName AND CompID = @CompID AND BranchID = @BranchID)
+        RETURN -1;
+    INSERT INTO Customers (Cust_ID, Cust_Grp_No, Cust_SSN, Cust_Name, Cust_Phone, Cust_Fax, Cust_Address, Cust_Email, Notes,
+        Contact_Person, Contact_SSN, Contact_Mobile, Contact_Email, Cust_Max, Cust_Status_No, Discount, Cust_Pay_Type, NeedStamp,
+        TaxType, PriceType, Client_Identifier_ID, Register_Date, PointsCard, StartDate, EndDate, Phone2, CityID, RegionID, BranchID,
+        ExpirationCard, CVV2, country_ID, ZIP_ID, ApiVendor_id, BranchIDCallCenter, CompID, Password, CustLang)
+    VALUES (@CustID, @CustGrpNo, @CustSSN, @CustName, @CustPhone, @CustFax, @CustAddress, @CustEmail, @Notes,
+        @ContactPerson, @ContactSSN, @ContactMobile, @ContactEmail, @CustMax, @CustStatusNo, @Discount, @CustPayType, @NeedStamp,
+        @TaxType, @PriceType, @ClientID, @RegisterDate, @PointsCard, @StartDate, @EndDate, @CustPhone2, @CityID, @RegionID, @BranchID,
+        @ExpirationCard, @CVV2, @country, @ZIP_ID, @ApiVendorId, @BranchIDCallCenter, @CompID, @PWD, @CustLang);
+    RETURN 0;
+END
+GO
+CREATE PROCEDURE [dbo].[SP_Update_Customer]
+    @CustID int = NULL, @CustGrpNo int = NULL, @CustSSN nvarchar(255) = NULL, @CustName nvarchar(255) = NULL,
+    @CustPhone nvarchar(255) = NULL, @CustFax nvarchar(255) = NULL, @CustAddress nvarchar(255) = NULL, @CustEmail nvarchar(255) = NULL,
+    @Notes nvarchar(255) = NULL, @ContactPerson nvarchar(255) = NULL, @ContactSSN nvarchar(255) = NULL, @ContactMobile nvarchar(255) = NULL,
+    @ContactEmail nvarchar(255) = NULL, @CustMax float = NULL, @CustStatusNo int = NULL, @Discount float = NULL, @CustPayType int = NULL,
+    @NeedStamp bit = NULL, @TaxType int = NULL, @Pricetype int = NULL, @ClientID int = NULL, @RegisterDate datetime = NULL,
+    @card nvarchar(255) = NULL, @StartDate datetime = NULL, @EndDate datetime = NULL, @CustPhone2 nvarchar(255) = NULL,
+    @CityID int = NULL, @RegionID int = NULL, @BranchID int = NULL, @ExpirationCard nvarchar(255) = NULL, @CVV2 nvarchar(255) = NULL,
+    @country int = NULL, @ZIP_ID int = NULL, @BranchIDCallCenter int = NULL, @CompID int = NULL, @PWD nvarchar(255) = NULL, @CustLang int = NULL
+AS
+BEGIN
+    UPDATE Customers SET Cust_Grp_No = @CustGrpNo, Cust_SSN = @CustSSN, Cust_Name = @CustName, Cust_Phone = @CustPhone,
+        Cust_Fax = @CustFax, Cust_Address = @CustAddress, Cust_Email = @CustEmail, Notes = @Notes, Contact_Person = @ContactPerson,
+        Contact_SSN = @ContactSSN, Contact_Mobile = @ContactMobile, Contact_Email = @ContactEmail, Cust_Max = @CustMax,
+        Cust_Status_No = @CustStatusNo, Discount = @Discount, Cust_Pay_Type = @CustPayType, NeedStamp = @NeedStamp, TaxType = @TaxType,
+        PriceType = @Pricetype, Client_Identifier_ID = @ClientID, Register_Date = @RegisterDate, PointsCard = @card, StartDate = @StartDate,
+        EndDate = @EndDate, Phone2 = @CustPhone2, CityID = @CityID, RegionID = @RegionID, ExpirationCard = @ExpirationCard, CVV2 = @CVV2,
+        country_ID = @country, ZIP_ID = @ZIP_ID, BranchIDCallCenter = @BranchIDCallCenter, Password = @PWD, CustLang = @CustLang
+    WHERE Cust_ID = @CustID AND CompID = @CompID AND BranchID = @BranchID;
+END
+GO
+CREATE PROCEDURE [dbo].[SP_Delete_Customer] @CustID int = NULL, @CompID int = NULL, @BranchID int = NULL
+AS
+BEGIN
+    DELETE FROM Customers WHERE Cust_ID = @CustID AND CompID = @CompID AND BranchID = @BranchID;
+END
+GO
+CREATE PROCEDURE [dbo].[SP_GetLastSrl_Customer] @CustID int = NULL OUTPUT, @CompID int = NULL, @BranchID int = NULL
+AS
+BEGIN
+    SELECT @CustID = ISNULL(MAX(Cust_ID), 0) + 1 FROM Customers WHERE CompID = @CompID AND BranchID = @BranchID;
+    SELECT @CustID;
+END
+GO
+CREATE PROCEDURE [dbo].[SP_Select_Customer_ByGroupID] @CustGrpNo int = NULL, @CompId int = NULL, @BranchID int = NULL
+AS
+BEGIN
+    SELECT * FROM Customers WHERE Cust_Grp_No = @CustGrpNo AND CompID = @CompId AND BranchID = @BranchID ORDER BY Cust_ID;
+END
+GO
+CREATE PROCEDURE [dbo].[SP_SelectAll_CustomerInformations_HaveCar] @CompID int = NULL, @BranchID int = NULL
+AS
+BEGIN
+    SELECT DISTINCT c.* FROM Customers c INNER JOIN CustomerCars cc ON cc.Cust_ID = c.Cust_ID
+    WHERE c.CompID = @CompID AND c.BranchID = @BranchID;
+END
+GO
+-- Customer cars (CustomerCarsDataAccess): RETURN 0 saved, -1 the car number is already used.
+CREATE PROCEDURE [dbo].[SP_AddNew_CustomerCars]
+    @Cust_ID int = NULL, @Cust_CarNumber nvarchar(50) = NULL, @CarOdometer float = NULL, @CarImage varbinary(max) = NULL,
+    @Note nvarchar(255) = NULL, @NothingImage bit = NULL
+AS
+BEGIN
+    IF EXISTS (SELECT 1 FROM CustomerCars WHERE Cust_CarNumber = @Cust_CarNumber)
+        RETURN -1;
+    INSERT INTO CustomerCars (Cust_ID, Cust_CarNumber, CarOdometer, CarImage, Note, CreateDate)
+    VALUES (@Cust_ID, @Cust_CarNumber, @CarOdometer, CASE WHEN @NothingImage = 1 THEN NULL ELSE @CarImage END, @Note, GETDATE());
+    RETURN 0;
+END
+GO
+CREATE PROCEDURE [dbo].[SP_Update_CustomerCars]
+    @Cust_ID int = NULL, @Cust_CarNumber nvarchar(50) = NULL, @CarOdometer float = NULL, @CarImage varbinary(max) = NULL,
+    @Note nvarchar(255) = NULL, @NothingImage bit = NULL, @OldCust_CarNumber nvarchar(50) = NULL
+AS
+BEGIN
+    IF @Cust_CarNumber <> @OldCust_CarNumber AND EXISTS (SELECT 1 FROM CustomerCars WHERE Cust_CarNumber = @Cust_CarNumber)
+        RETURN -1;
+    UPDATE CustomerCars SET Cust_ID = @Cust_ID, Cust_CarNumber = @Cust_CarNumber, CarOdometer = @CarOdometer, Note = @Note,
+        CarImage = CASE WHEN @NothingImage = 1 THEN CarImage ELSE @CarImage END
+    WHERE Cust_CarNumber = @OldCust_CarNumber;
+    RETURN 0;
+END
+GO
+CREATE PROCEDURE [dbo].[SP_SelectAll_CustomerCars_ByCustID] @Cust_ID int = NULL
+AS
+BEGIN
+    SELECT * FROM CustomerCars WHERE Cust_ID = @Cust_ID ORDER BY CreateDate;
+END
+GO
+CREATE PROCEDURE [dbo].[SP_Select_CustomerCar_ByCustIDAndCust_CarNumber] @Cust_ID int = NULL, @Cust_CarNumber nvarchar(50) = NULL
+AS
+BEGIN
+    SELECT * FROM CustomerCars WHERE Cust_ID = @Cust_ID AND Cust_CarNumber = @Cust_CarNumber;
+END
+GO
+CREATE PROCEDURE [dbo].[SP_CustomerID_ByCarNumber] @Cust_CarNumber nvarchar(50) = NULL, @Cust_ID int = NULL OUTPUT
+AS
+BEGIN
+    SELECT @Cust_ID = ISNULL(MAX(Cust_ID), 0) FROM CustomerCars WHERE Cust_CarNumber = @Cust_CarNumber;
+    SELECT @Cust_ID;
+END
+GO
+CREATE PROCEDURE [dbo].[SP_CustomerCars_CustomerCarImage_ByCarNumber] @Cust_CarNumber nvarchar(50) = NULL
+AS
+BEGIN
+    SELECT CarImage FROM CustomerCars WHERE Cust_CarNumber = @Cust_CarNumber;
+END
+GO
+CREATE PROCEDURE [dbo].[SP_GetLast_MasterInvoice_CustCarOdometer] @Cust_CarNumber nvarchar(50) = NULL
+AS
+BEGIN
+    SELECT TOP 1 CarOdometer FROM MasterInvoice WHERE Cust_CarNumber = @Cust_CarNumber ORDER BY Sell_Time DESC;
+END
+GO
+-- Products and categories (ProductData, SubCategoryData).
+CREATE PROCEDURE [dbo].[SP_Delete_Products] @PID nvarchar(50) = NULL, @CompID int = NULL, @BranchID int = NULL
+AS
+BEGIN
+    IF EXISTS (SELECT 1 FROM SlaveInv WHERE Item_Barcode = (SELECT TOP 1 P_Barcode FROM Products WHERE P_ID = @PID AND CompID = @CompID AND BranchID = @BranchID))
+        RETURN 0;
+    DELETE FROM MultiStoreQuantity WHERE ProductNo = @PID AND CompID = @CompID AND BranchID = @BranchID;
+    DELETE FROM Products WHERE P_ID = @PID AND CompID = @CompID AND BranchID = @BranchID;
+    RETURN 1;
+END
+GO
+CREATE PROCEDURE [dbo].[SP_SearchProductByName] @pName nvarchar(255) = NULL, @CompID int = NULL, @BranchID int = NULL
+AS
+BEGIN
+    SELECT * FROM Products WHERE (P_ADesc LIKE N'%' + @pName + N'%' OR P_EDesc LIKE N'%' + @pName + N'%')
+      AND CompID = @CompID AND BranchID = @BranchID ORDER BY P_ADesc;
+END
+GO
+CREATE PROCEDURE [dbo].[SP_Select_ProductInformations_ByDetailsID] @PCatNo int = NULL, @PSubCatNo int = NULL, @CompID int = NULL, @BranchID int = NULL
+AS
+BEGIN
+    SELECT * FROM Products WHERE P_Cat_No = @PCatNo AND P_SubCat_No = @PSubCatNo AND CompID = @CompID AND BranchID = @BranchID ORDER BY P_ID;
+END
+GO
+CREATE PROCEDURE [dbo].[SP_Delete_SubCategory] @SubCatID int = NULL, @CompID int = NULL, @BranchID int = NULL
+AS
+BEGIN
+    DELETE FROM SubCategories WHERE Sub_Cat_ID = @SubCatID AND CompID = @CompID AND BranchID = @BranchID;
+END
+GO
+CREATE PROCEDURE [dbo].[SP_Select_SubCategoryInformations_ByID] @SubCatID int = NULL, @CompID int = NULL, @BranchID int = NULL
+AS
+BEGIN
+    SELECT * FROM SubCategories WHERE Sub_Cat_ID = @SubCatID AND CompID = @CompID AND BranchID = @BranchID;
+END
+GO
+CREATE PROCEDURE [dbo].[SP_Select_SubCategoryInformations_ByMainCatID] @CompID int = NULL, @BranchID int = NULL, @CatNo int = NULL
+AS
+BEGIN
+    SELECT * FROM SubCategories WHERE MainCategory_ID = @CatNo AND CompID = @CompID AND BranchID = @BranchID ORDER BY Sub_Cat_ID;
+END
+GO
+CREATE PROCEDURE [dbo].[SP_GetLastSrl_SubCategory] @subCatID int = NULL OUTPUT, @CompID int = NULL, @BranchID int = NULL
+AS
+BEGIN
+    SELECT @subCatID = ISNULL(MAX(Sub_Cat_ID), 0) + 1 FROM SubCategories WHERE CompID = @CompID AND BranchID = @BranchID;
+    SELECT @subCatID;
+END
+GO
+-- Stock of one item per store: quantity in, out and the balance (ProductData.7, reports).
+CREATE PROCEDURE [dbo].[SP_GetItemBalance] @ItemNo nvarchar(50) = NULL, @CompID int = NULL, @BranchID int = NULL
+AS
+BEGIN
+    SELECT q.StoreNo, s.Store_AName, s.Store_EName, p.P_ID, p.P_Barcode, p.P_ADesc, p.P_EDesc,
+           ISNULL(q.P_Current_Qnty, 0) AS Balance, ISNULL(q.P_Cost, 0) AS P_Cost
+    FROM MultiStoreQuantity q
+    INNER JOIN Products p ON p.P_ID = q.ProductNo AND p.CompID = q.CompID AND p.BranchID = q.BranchID
+    LEFT OUTER JOIN Stores s ON s.Store_ID = q.StoreNo AND s.CompID = q.CompID
+    WHERE (p.P_ID = @ItemNo OR p.P_Barcode = @ItemNo) AND q.CompID = @CompID AND q.BranchID = @BranchID
+    ORDER BY q.StoreNo;
+END
+GO
+-- Receipt vouchers (ReceiptVoucherData): RETURN 0 saved.
+CREATE PROCEDURE [dbo].[SP_AddNew_ReceiptVoucher]
+    @RecVouchID int = NULL, @RecVouchDate datetime = NULL, @ReceiptFrom int = NULL, @RecVouchVal float = NULL, @Statment nvarchar(255) = NULL,
+    @RecVouchType int = NULL, @BankNo int = NULL, @CheckNo nvarchar(255) = NULL, @CheckDate datetime = NULL
+AS
+BEGIN
+    IF EXISTS (SELECT 1 FROM Receipt_Vouchers WHERE Receipt_Voucher_ID = @RecVouchID)
+        RETURN -1;
+    INSERT INTO Receipt_Vouchers (Receipt_Voucher_ID, Receipt_Voucher_Date, Receipt_From, Receipt_Voucher_Val, Statment,
+        Receipt_Voucher_Type, Bank_No, Check_No, Check_Date, Visibility)
+    VALUES (@RecVouchID, @RecVouchDate, @ReceiptFrom, @RecVouchVal, @Statment, @RecVouchType, @BankNo, @CheckNo, @CheckDate, 1);
+    RETURN 0;
+END
+GO
+CREATE PROCEDURE [dbo].[SP_Update_ReceiptVoucher]
+    @ReceiptVoucherID int = NULL, @ReceiptVoucherDate datetime = NULL, @ReceiptFrom int = NULL, @ReceiptVoucherVal float = NULL,
+    @Statment nvarchar(255) = NULL, @ReceiptVoucherType int = NULL, @BankNo int = NULL, @CheckNo nvarchar(255) = NULL,
+    @CheckDate datetime = NULL, @ToPoint bit = NULL, @PosNo int = NULL
+AS
+BEGIN
+    UPDATE Receipt_Vouchers SET Receipt_Voucher_Date = @ReceiptVoucherDate, Receipt_From = @ReceiptFrom, Receipt_Voucher_Val = @ReceiptVoucherVal,
+        Statment = @Statment, Receipt_Voucher_Type = @ReceiptVoucherType, Bank_No = @BankNo, Check_No = @CheckNo, Check_Date = @CheckDate,
+        ToPoint = @ToPoint, PosNo = @PosNo
+    WHERE Receipt_Voucher_ID = @ReceiptVoucherID;
+    RETURN 0;
+END
+GO
+CREATE PROCEDURE [dbo].[SP_Delete_ReceiptVoucher] @ReceiptVoucherID int = NULL
+AS
+BEGIN
+    DELETE FROM Receipt_Vouchers WHERE Receipt_Voucher_ID = @ReceiptVoucherID;
+END
+GO
+CREATE PROCEDURE [dbo].[SP_Select_ReceiptVoucherInformations_ByID] @ReceiptVoucherID int = NULL
+AS
+BEGIN
+    SELECT * FROM Receipt_Vouchers WHERE Receipt_Voucher_ID = @ReceiptVoucherID;
+END
+GO
+CREATE PROCEDURE [dbo].[SP_SelectAll_ReceiptVoucherInformations]
+AS
+BEGIN
+    SELECT * FROM Receipt_Vouchers ORDER BY Receipt_Voucher_ID;
+END
+GO
+CREATE PROCEDURE [dbo].[SP_GetLastSrl_Receipts] @ReceiptNo int = NULL OUTPUT
+AS
+BEGIN
+    SELECT @ReceiptNo = ISNULL(MAX(ReceiptNo), 0) + 1 FROM ReceiptsCash;
+    SELECT @ReceiptNo;
+END
+GO
+-- Expenses (ExpenseData, ExpenseTypeData): RETURN 1 when a type still has expenses.
+CREATE PROCEDURE [dbo].[SP_Delete_Expense] @ExpID int = NULL
+AS
+BEGIN
+    DELETE FROM Expenses WHERE Exp_ID = @ExpID;
+END
+GO
+CREATE PROCEDURE [dbo].[SP_Delete_ExpensesTypes] @CompID int = NULL, @BranchID int = NULL, @ExpTypeID int = NULL
+AS
+BEGIN
+    DELETE FROM Expenses_Types WHERE ExpType_ID = @ExpTypeID AND CompID = @CompID AND BranchID = @BranchID;
+END
+GO
+CREATE PROCEDURE [dbo].[SP_CheckExpensesChild] @ExpID int = NULL, @CompID int = NULL, @BranchID int = NULL
+AS
+BEGIN
+    IF EXISTS (SELECT 1 FROM Expenses WHERE Exp_Type_No = @ExpID AND CompID = @CompID AND BranchID = @BranchID)
+        RETURN 1;
+    RETURN 0;
+END
+GO
+-- Costs added to a purchase (OutPurchaseData): @Type Insert / Update / Select.
+CREATE PROCEDURE [dbo].[SP_OutExpenses]
+    @Type nvarchar(50) = NULL, @PurchaseNo int = NULL, @Shipping float = NULL, @Insurance float = NULL, @Customsfees float = NULL,
+    @Clearance float = NULL, @Transportation float = NULL, @Workers float = NULL, @Tax float = NULL, @Storage float = NULL, @ID int = NULL
+AS
+BEGIN
+    IF @Type = N'Insert'
+    BEGIN
+        INSERT INTO OutExpenses (ID, PurchaseNo, Shipping, Insurance, Customsfees, Clearance, Transportation, Workers, Tax, Storage)
+        SELECT ISNULL(MAX(ID), 0) + 1, @PurchaseNo, @Shipping, @Insurance, @Customsfees, @Clearance, @Transportation, @Workers, @Tax, @Storage FROM OutExpenses;
+    END
+    ELSE IF @Type = N'Update'
+    BEGIN
+        UPDATE OutExpenses SET PurchaseNo = @PurchaseNo, Shipping = @Shipping, Insurance = @Insurance, Customsfees = @Customsfees,
+            Clearance = @Clearance, Transportation = @Transportation, Workers = @Workers, Tax = @Tax, Storage = @Storage
+        WHERE ID = @ID;
+    END
+    ELSE
+    BEGIN
+        SELECT * FROM OutExpenses WHERE (@PurchaseNo IS NULL OR PurchaseNo = @PurchaseNo) ORDER BY ID;
+    END
+END
+GO
+-- Taxes (TaxData): @Type Select / SelectIsVisable / Insert (RETURN -1 duplicate name, 0 saved) / Update.
+CREATE PROCEDURE [dbo].[SP_SelectAll_TaxValues]
+    @Type nvarchar(50) = NULL, @Tax_ID int = NULL, @TaxARDesc nvarchar(255) = NULL, @TAXEnDesc nvarchar(255) = NULL,
+    @Tax_Value float = NULL, @CBISActive bit = NULL
+AS
+BEGIN
+    IF @Type = N'Insert'
+    BEGIN
+        IF EXISTS (SELECT 1 FROM Tax WHERE TaxARDesc = @TaxARDesc) RETURN -1;
+        INSERT INTO Tax (Tax_ID, TaxARDesc, TAXEnDesc, Tax_Value, NORSANIAActive)
+        SELECT ISNULL(MAX(Tax_ID), 0) + 1, @TaxARDesc, @TAXEnDesc, @Tax_Value, @CBISActive FROM Tax;
+        RETURN 0;
+    END
+    IF @Type = N'Update'
+    BEGIN
+        IF EXISTS (SELECT 1 FROM Tax WHERE TaxARDesc = @TaxARDesc AND Tax_ID <> @Tax_ID) RETURN -1;
+        UPDATE Tax SET TaxARDesc = @TaxARDesc, TAXEnDesc = @TAXEnDesc, Tax_Value = @Tax_Value, NORSANIAActive = @CBISActive WHERE Tax_ID = @Tax_ID;
+        RETURN 0;
+    END
+    IF @Type = N'SelectIsVisable'
+        SELECT * FROM Tax WHERE NORSANIAActive = 1 ORDER BY Tax_ID;
+    ELSE
+        SELECT * FROM Tax ORDER BY Tax_ID;
+    RETURN 0;
+END
+GO
+CREATE PROCEDURE [dbo].[SP_SelectAll_TaxTypes]
+AS
+BEGIN
+    SELECT * FROM TaxTypes ORDER BY Tax_ID;
+END
+GO
+CREATE PROCEDURE [dbo].[SP_SelectAll_PaymentType]
+AS
+BEGIN
+    SELECT * FROM PaymentsTypes ORDER BY Pymnt_Type_ID;
+END
+GO
+-- Interface language (UserData, ProgramSettingsDataAcces).
+CREATE PROCEDURE [dbo].[SP_Languages] @Type nvarchar(50) = NULL, @ID int = NULL
+AS
+BEGIN
+    IF @Type = N'UpdateUserLang'
+        UPDATE Language SET InterfaceLanguage = @ID;
+    ELSE IF @Type = N'GetInterfaceLanguage'
+        SELECT TOP 1 InterfaceLanguage FROM Language ORDER BY ID;
+    ELSE
+        SELECT 1 AS ID, N'العربية' AS LanguageName UNION ALL SELECT 2, N'English';
+END
+GO
+-- Last values chosen on the product screen (LastValuesData).
+CREATE PROCEDURE [dbo].[SP_GetLastValues] @CompID int = NULL, @BranchID int = NULL
+AS
+BEGIN
+    SELECT * FROM LastValues WHERE CompID = @CompID AND BranchID = @BranchID;
+END
+GO
+CREATE PROCEDURE [dbo].[SP_SetLastValues]
+    @CompID int = NULL, @BranchID int = NULL, @StoreNo int = NULL, @MainCatNo int = NULL, @SubCatNo int = NULL, @TaxVal float = NULL, @UnitNo int = NULL
+AS
+BEGIN
+    DELETE FROM LastValues WHERE CompID = @CompID AND BranchID = @BranchID;
+    INSERT INTO LastValues (CompID, BranchID, StoreNo, MainCatNo, SubCatNo, TaxVal, UnitNo)
+    VALUES (@CompID, @BranchID, @StoreNo, @MainCatNo, @SubCatNo, @TaxVal, @UnitNo);
+END
+GO
+CREATE PROCEDURE [dbo].[SP_UpdateLastValues]
+    @StoreNo int = NULL, @MainCatNo int = NULL, @SubCatNo int = NULL, @TaxVal float = NULL, @UnitNo int = NULL, @CompID int = NULL, @BranchID int = NULL
+AS
+BEGIN
+    IF NOT EXISTS (SELECT 1 FROM LastValues WHERE CompID = @CompID AND BranchID = @BranchID)
+        INSERT INTO LastValues (CompID, BranchID) VALUES (@CompID, @BranchID);
+    UPDATE LastValues SET StoreNo = @StoreNo, MainCatNo = @MainCatNo, SubCatNo = @SubCatNo, TaxVal = @TaxVal, UnitNo = @UnitNo
+    WHERE CompID = @CompID AND BranchID = @BranchID;
+END
+GO
+-- Users and companies.
+CREATE PROCEDURE [dbo].[SP_Delete_User] @Users_ID int = NULL, @CompID int = NULL, @BranchID int = NULL
+AS
+BEGIN
+    IF EXISTS (SELECT 1 FROM MasterInvoice WHERE Cashier_No = @Users_ID AND Branch_No = @BranchID)
+        RETURN 0;
+    DELETE FROM UserPremissions WHERE User_ID = @Users_ID AND CompID = @CompID AND BranchID = @BranchID;
+    DELETE FROM Users WHERE Users_ID = @Users_ID AND CompID = @CompID AND BranchID = @BranchID;
+    RETURN 1;
+END
+GO
+CREATE PROCEDURE [dbo].[SP_Delete_Company] @CompID int = NULL
+AS
+BEGIN
+    DELETE FROM Company_Informations WHERE Comp_ID = @CompID;
+END
+GO
+CREATE PROCEDURE [dbo].[SP_GetLastSrl_Company] @CompNo int = NULL OUTPUT
+AS
+BEGIN
+    SELECT @CompNo = ISNULL(MAX(Comp_ID), 0) + 1 FROM Company_Informations;
+    SELECT @CompNo;
+END
+GO
+CREATE PROCEDURE [dbo].[SP_SelectAll_SupplierInformations] @CompID int = NULL, @BranchID int = NULL, @SupType int = NULL
+AS
+BEGIN
+    SELECT * FROM Suppliers WHERE CompID = @CompID AND BranchID = @BranchID ORDER BY Sup_ID;
+END
+GO
+CREATE PROCEDURE [dbo].[SP_CheckOffersChild] @OfferID int = NULL
+AS
+BEGIN
+    IF EXISTS (SELECT 1 FROM OffersDetails WHERE OfferNo = @OfferID)
+        RETURN 1;
+    RETURN 0;
+END
+GO
+-- Billiard tables (clsBilliardsTables): RETURN 1 saved, -1 the name or number is already used.
+CREATE PROCEDURE [dbo].[SP_AddNew_TableBilliard]
+    @R_Name nvarchar(255) = NULL, @GroupBarcode nvarchar(255) = NULL, @R_ImageTable nvarchar(255) = NULL, @R_IsAvailable bit = NULL,
+    @R_IsUsed bit = NULL, @R_RoomID int = NULL, @R_IsPerHour bit = NULL, @R_IsConnectedToPort bit = NULL,
+    @R_CodeOpenTable nvarchar(255) = NULL, @R_CodeCloseTable nvarchar(255) = NULL, @R_TableNumber int = NULL
+AS
+BEGIN
+    IF EXISTS (SELECT 1 FROM TableReservation WHERE R_Name = @R_Name OR R_TableNumber = CAST(@R_TableNumber AS nvarchar(50)))
+        RETURN -1;
+    INSERT INTO TableReservation (R_ID, R_Name, R_TableBarcode, R_ImagePath, R_IsAvailable, R_IsUsed, R_RoomID, R_IsPerHour,
+        R_IsConnectedToPort, R_CodeOpenTable, R_CodeCloseTable, R_TableNumber)
+    SELECT ISNULL(MAX(R_ID), 0) + 1, @R_Name, @GroupBarcode, @R_ImageTable, @R_IsAvailable, @R_IsUsed, @R_RoomID, @R_IsPerHour,
+        @R_IsConnectedToPort, @R_CodeOpenTable, @R_CodeCloseTable, @R_TableNumber FROM TableReservation;
+    RETURN 1;
+END
+GO
+CREATE PROCEDURE [dbo].[SP_Update_TableBilliard]
+    @R_ID int = NULL, @R_Name nvarchar(255) = NULL, @GroupBarcode nvarchar(255) = NULL, @R_ImageTable nvarchar(255) = NULL,
+    @R_IsAvailable bit = NULL, @R_IsUsed bit = NULL, @R_RoomID int = NULL, @R_IsPerHour bit = NULL, @R_IsConnectedToPort bit = NULL,
+    @R_CodeOpenTable nvarchar(255) = NULL, @R_CodeCloseTable nvarchar(255) = NULL, @R_TableNumber int = NULL
+AS
+BEGIN
+    IF EXISTS (SELECT 1 FROM TableReservation WHERE R_Name = @R_Name AND R_ID <> @R_ID)
+        RETURN -1;
+    UPDATE TableReservation SET R_Name = @R_Name, R_TableBarcode = @GroupBarcode, R_ImagePath = @R_ImageTable, R_IsAvailable = @R_IsAvailable,
+        R_IsUsed = @R_IsUsed, R_RoomID = @R_RoomID, R_IsPerHour = @R_IsPerHour, R_IsConnectedToPort = @R_IsConnectedToPort,
+        R_CodeOpenTable = @R_CodeOpenTable, R_CodeCloseTable = @R_CodeCloseTable, R_TableNumber = @R_TableNumber
+    WHERE R_ID = @R_ID;
+    RETURN 1;
+END
+GO
+-- Card terminal settings and transactions (CardsData, RestDataAcces).
+CREATE PROCEDURE [dbo].[SP_AddNew_CardSettings]
+    @AccountID nvarchar(255) = NULL, @SecretKey nvarchar(255) = NULL, @mode nvarchar(50) = NULL, @BankID int = NULL, @ZipCode int = NULL,
+    @TamplateForm int = NULL, @FtpURL nvarchar(255) = NULL, @FtpUserName nvarchar(255) = NULL, @FtpPwd nvarchar(255) = NULL,
+    @Comp_ID int = NULL, @BranchID int = NULL, @PathTransfer nvarchar(255) = NULL
+AS
+BEGIN
+    DELETE FROM CardsSettings WHERE Comp_ID = @Comp_ID AND BranchID = @BranchID;
+    INSERT INTO CardsSettings (AccountID, SecretKey, mode, BankID, ZipCode, TamplateForm, FtpURL, FtpUserName, FtpPwd, Comp_ID, BranchID, PathTransfer)
+    VALUES (@AccountID, @SecretKey, @mode, @BankID, @ZipCode, @TamplateForm, @FtpURL, @FtpUserName, @FtpPwd, @Comp_ID, @BranchID, @PathTransfer);
+END
+GO
+CREATE PROCEDURE [dbo].[sp_AddCardTransaction]
+    @ID int = NULL, @response int = NULL, @responsetext nvarchar(255) = NULL, @authcode int = NULL, @transactionid bigint = NULL,
+    @avsresponse nvarchar(255) = NULL, @cvvresponse nvarchar(255) = NULL, @orderid int = NULL, @type nvarchar(50) = NULL,
+    @response_code int = NULL, @Register int = NULL, @MerchantID nvarchar(255) = NULL, @TerminalID nvarchar(255) = NULL,
+    @Account nvarchar(255) = NULL, @CardType int = NULL, @TranDatSource nvarchar(255) = NULL, @CardHolder nvarchar(255) = NULL,
+    @ApprovalCode int = NULL, @AppLabel nvarchar(255) = NULL, @EntryMethod nvarchar(255) = NULL, @TotalAmount decimal(18,3) = NULL,
+    @AuthMode nvarchar(255) = NULL, @AID nvarchar(255) = NULL, @TVR nvarchar(255) = NULL, @IAD nvarchar(255) = NULL, @TSI int = NULL,
+    @ARC int = NULL, @Signature nvarchar(max) = NULL, @Zip int = NULL, @cvv int = NULL, @BillingAdress nvarchar(255) = NULL
+AS
+BEGIN
+    INSERT INTO CardsTransaction (ID, response, responsetext, authcode, transactionid, avsresponse, cvvresponse, orderid, type,
+        response_code, Register, MerchantID, TerminalID, Account, CardType, TranDatSource, CardHolder, ApprovalCode, AppLabel,
+        EntryMethod, TotalAmount, AuthMode, AID, TVR, IAD, TSI, ARC, Signature, Zip, cvv, BillingAdress)
+    VALUES (@ID, @response, @responsetext, @authcode, @transactionid, @avsresponse, @cvvresponse, @orderid, @type,
+        @response_code, @Register, @MerchantID, @TerminalID, @Account, @CardType, @TranDatSource, @CardHolder, @ApprovalCode, @AppLabel,
+        @EntryMethod, @TotalAmount, @AuthMode, @AID, @TVR, @IAD, @TSI, @ARC, @Signature, @Zip, @cvv, @BillingAdress);
+END
 GO
