@@ -2413,6 +2413,38 @@ CREATE TABLE [dbo].[Transfers] (
 
 GO
 
+-- The payment-terminal integration settings live in their own database, MassIntegrationDb
+-- (frm_ProgramSettings builds its connection from CS.txt with that catalog; 003's IntegrationDAL
+-- reads and writes tables Integration and IntegrationLog there). Each batch of this file opens
+-- its own connection, so the USE below stays inside its batch.
+IF DB_ID(N'MassIntegrationDb') IS NULL
+    CREATE DATABASE [MassIntegrationDb]
+GO
+USE [MassIntegrationDb];
+IF OBJECT_ID(N'dbo.Integration', N'U') IS NULL
+CREATE TABLE [dbo].[Integration] (
+    [Id] int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [PosId] nvarchar(50) NULL,
+    [Title] nvarchar(255) NULL,
+    [baseUrl] nvarchar(500) NULL,
+    [settings] nvarchar(max) NULL,
+    [links] nvarchar(max) NULL,
+    [Type] int NULL DEFAULT 0,
+    [Request_Type] int NULL DEFAULT 0,
+    [IsActive] bit NULL DEFAULT 0
+);
+IF OBJECT_ID(N'dbo.IntegrationLog', N'U') IS NULL
+CREATE TABLE [dbo].[IntegrationLog] (
+    [Id] int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [IntegrationTitle] nvarchar(255) NULL,
+    [Request] nvarchar(max) NULL,
+    [Response] nvarchar(max) NULL,
+    [Status] int NULL DEFAULT 0,
+    [ExecutionTime] datetime NULL,
+    [ExecutionDuration] int NULL DEFAULT 0
+);
+GO
+
 -- dbo.Split: the pieces of a delimited list, one row each in column items
 -- (Flavors.vb and RestDataAcces.vb read the ExtraLevel lists of flavour ids through it).
 CREATE FUNCTION [dbo].[Split] (@String nvarchar(max), @Delimiter nvarchar(10))
@@ -4224,5 +4256,386 @@ BEGIN
     VALUES (@ID, @response, @responsetext, @authcode, @transactionid, @avsresponse, @cvvresponse, @orderid, @type,
         @response_code, @Register, @MerchantID, @TerminalID, @Account, @CardType, @TranDatSource, @CardHolder, @ApprovalCode, @AppLabel,
         @EntryMethod, @TotalAmount, @AuthMode, @AID, @TVR, @IAD, @TSI, @ARC, @Signature, @Zip, @cvv, @BillingAdress);
+END
+GO
+
+-- Held orders (SalesReportMakerDataAcces, Frm_HoldSMS): @T Getmaster / GetHoldOrder list held
+-- orders between two times (-1 means any branch, cashier, point or customer); GetSlave lists the
+-- lines of one held order.
+CREATE PROCEDURE [dbo].[SP_HoldTable]
+    @T nvarchar(50) = NULL, @StartTime datetime = NULL, @EndTime datetime = NULL, @BranchNo int = -1, @CasheerNo int = -1,
+    @PointNo int = -1, @CustomerNo int = -1, @HoldNo int = NULL, @CompID int = NULL, @BranchID int = NULL
+AS
+BEGIN
+    IF @T = N'GetSlave'
+    BEGIN
+        SELECT t.Item_Barcode, t.Ptoducts_Desc, t.Qty, t.Sell_Price AS Price, t.Discount_Per,
+               t.Qty * t.Sell_Price * (1 - ISNULL(t.Discount_Per, 0)) AS TotalPrice, t.Item_Cost,
+               t.Qty * (t.Sell_Price * (1 - ISNULL(t.Discount_Per, 0)) / (1 + ISNULL(t.Tax_Per, 0)) - ISNULL(t.Item_Cost, 0)) AS Profit
+        FROM SlaveTable t
+        WHERE t.Table_No = @HoldNo AND (@CompID IS NULL OR t.CompID = @CompID) AND (@BranchID IS NULL OR t.BranchID = @BranchID)
+        ORDER BY t.IndexRow;
+        RETURN;
+    END
+    SELECT CAST(0 AS bit) AS Chk, h.Hold_Number AS Invoice_No, CAST(h.HoldTime AS date) AS Sell_Date,
+           CONVERT(nvarchar(15), h.HoldTime, 8) AS Sell_Time, u.User_Full_Name, c.Cust_Name, c.Cust_Phone, h.CustomerID AS CustID,
+           h.PointNo AS point_No, h.BranchNo,
+           ISNULL((SELECT SUM(t.Qty * t.Sell_Price * (1 - ISNULL(t.Discount_Per, 0))) FROM SlaveTable t
+                   WHERE t.Table_No = h.Hold_Number AND t.BranchID = h.BranchID), 0) AS Paid_Value
+    FROM Hold_Table h
+    LEFT OUTER JOIN Users u ON u.Users_ID = h.CasheerNo AND u.BranchID = h.BranchID
+    LEFT OUTER JOIN Customers c ON c.Cust_ID = h.CustomerID
+    WHERE h.HoldTime BETWEEN @StartTime AND @EndTime
+      AND (@BranchNo = -1 OR h.BranchNo = @BranchNo) AND (@CasheerNo = -1 OR h.CasheerNo = @CasheerNo)
+      AND (@PointNo = -1 OR h.PointNo = @PointNo) AND (@CustomerNo = -1 OR h.CustomerID = @CustomerNo)
+    ORDER BY h.HoldTime;
+END
+GO
+-- Items sold between two times, one row per item (comprehensive sales report).
+CREATE PROCEDURE [dbo].[SP_Select_InvoicesItems] @StartTime datetime = NULL, @EndTime datetime = NULL, @BranchNo int = -1
+AS
+BEGIN
+    SELECT s.Item_Barcode, MAX(s.Ptoducts_Desc) AS Ptoducts_Desc, SUM(s.Qty) AS Qty,
+           SUM(s.Qty * s.Sell_Price * (1 - ISNULL(s.Discount_Per, 0))) AS Total,
+           SUM(s.Qty * s.Sell_Price * (1 - ISNULL(s.Discount_Per, 0)) / (1 + ISNULL(s.Tax_Per, 0))) AS TotalWithoutTax,
+           SUM(s.Qty * ISNULL(s.Item_Cost, 0)) AS TotalCost
+    FROM MasterInvoice m
+    INNER JOIN SlaveInv s ON s.Inv_No = m.Invoice_No AND s.POSNo = m.point_No AND s.BranchNo = m.Branch_No
+    WHERE m.Sell_Time BETWEEN @StartTime AND @EndTime AND (@BranchNo = -1 OR m.Branch_No = @BranchNo)
+    GROUP BY s.Item_Barcode
+    ORDER BY s.Item_Barcode;
+END
+GO
+-- Sales tax reports: sales less returns per tax rate between two times (-1 = every branch).
+CREATE PROCEDURE [dbo].[Get_SalesTaxReport] @StartDate datetime = NULL, @EndDate datetime = NULL, @BranchNo int = -1
+AS
+BEGIN
+    SELECT x.Tax_Per, SUM(x.NetValue) AS NetValue, SUM(x.NetValue * x.Tax_Per) AS TaxValue, SUM(x.NetValue * (1 + x.Tax_Per)) AS TotalValue
+    FROM (
+        SELECT ISNULL(s.Tax_Per, 0) AS Tax_Per, s.Qty * s.Sell_Price * (1 - ISNULL(s.Discount_Per, 0)) / (1 + ISNULL(s.Tax_Per, 0)) AS NetValue
+        FROM MasterInvoice m INNER JOIN SlaveInv s ON s.Inv_No = m.Invoice_No AND s.POSNo = m.point_No AND s.BranchNo = m.Branch_No
+        WHERE m.Sell_Date BETWEEN CAST(@StartDate AS date) AND CAST(@EndDate AS date) AND (@BranchNo = -1 OR m.Branch_No = @BranchNo)
+        UNION ALL
+        SELECT ISNULL(r.Tax_Per, 0), -(r.Qty * r.Sell_Price * (1 - ISNULL(r.Discount_Per, 0)) / (1 + ISNULL(r.Tax_Per, 0)))
+        FROM MasterReturnsProduct mr INNER JOIN SlaveReturnsProduct r ON r.Slave_No = mr.Master_No AND r.PosNo = mr.point_No AND r.BranchNo = mr.Branch_No
+        WHERE CAST(mr.Return_Date AS date) BETWEEN CAST(@StartDate AS date) AND CAST(@EndDate AS date) AND (@BranchNo = -1 OR mr.Branch_No = @BranchNo)
+    ) x
+    GROUP BY x.Tax_Per
+    ORDER BY x.Tax_Per;
+END
+GO
+CREATE PROCEDURE [dbo].[Get_SalesTaxReportFullTime] @StartDate datetime = NULL, @EndDate datetime = NULL, @BranchNo int = -1
+AS
+BEGIN
+    SELECT x.Tax_Per, SUM(x.NetValue) AS NetValue, SUM(x.NetValue * x.Tax_Per) AS TaxValue, SUM(x.NetValue * (1 + x.Tax_Per)) AS TotalValue
+    FROM (
+        SELECT ISNULL(s.Tax_Per, 0) AS Tax_Per, s.Qty * s.Sell_Price * (1 - ISNULL(s.Discount_Per, 0)) / (1 + ISNULL(s.Tax_Per, 0)) AS NetValue
+        FROM MasterInvoice m INNER JOIN SlaveInv s ON s.Inv_No = m.Invoice_No AND s.POSNo = m.point_No AND s.BranchNo = m.Branch_No
+        WHERE m.Sell_Time BETWEEN @StartDate AND @EndDate AND (@BranchNo = -1 OR m.Branch_No = @BranchNo)
+        UNION ALL
+        SELECT ISNULL(r.Tax_Per, 0), -(r.Qty * r.Sell_Price * (1 - ISNULL(r.Discount_Per, 0)) / (1 + ISNULL(r.Tax_Per, 0)))
+        FROM MasterReturnsProduct mr INNER JOIN SlaveReturnsProduct r ON r.Slave_No = mr.Master_No AND r.PosNo = mr.point_No AND r.BranchNo = mr.Branch_No
+        WHERE mr.Return_Time BETWEEN @StartDate AND @EndDate AND (@BranchNo = -1 OR mr.Branch_No = @BranchNo)
+    ) x
+    GROUP BY x.Tax_Per
+    ORDER BY x.Tax_Per;
+END
+GO
+CREATE PROCEDURE [dbo].[Get_SalesTaxReportByInvoice] @StartDate datetime = NULL, @EndDate datetime = NULL, @BranchNo int = -1
+AS
+BEGIN
+    SELECT m.Invoice_No, m.point_No, m.Branch_No, m.Sell_Date, CONVERT(nvarchar(15), m.Sell_Time, 8) AS Sell_Time,
+           SUM(s.Qty * s.Sell_Price * (1 - ISNULL(s.Discount_Per, 0)) / (1 + ISNULL(s.Tax_Per, 0))) AS NetValue,
+           SUM(s.Qty * s.Sell_Price * (1 - ISNULL(s.Discount_Per, 0)) / (1 + ISNULL(s.Tax_Per, 0)) * ISNULL(s.Tax_Per, 0)) AS TaxValue,
+           SUM(s.Qty * s.Sell_Price * (1 - ISNULL(s.Discount_Per, 0))) AS TotalValue
+    FROM MasterInvoice m INNER JOIN SlaveInv s ON s.Inv_No = m.Invoice_No AND s.POSNo = m.point_No AND s.BranchNo = m.Branch_No
+    WHERE m.Sell_Date BETWEEN CAST(@StartDate AS date) AND CAST(@EndDate AS date) AND (@BranchNo = -1 OR m.Branch_No = @BranchNo)
+    GROUP BY m.Invoice_No, m.point_No, m.Branch_No, m.Sell_Date, m.Sell_Time
+    ORDER BY m.Sell_Time;
+END
+GO
+CREATE PROCEDURE [dbo].[Get_SalesTaxSubReport] @StartDate datetime = NULL, @EndDate datetime = NULL, @BranchNo int = -1
+AS
+BEGIN
+    SELECT pt.Pymnt_Type_ID, pt.ADesc, pt.EDesc, COUNT(m.Invoice_No) AS InvoiceCount, SUM(m.Paid_Value) AS Paid_Value
+    FROM MasterInvoice m INNER JOIN PaymentsTypes pt ON pt.Pymnt_Type_ID = m.payment_type_No
+    WHERE m.Sell_Date BETWEEN CAST(@StartDate AS date) AND CAST(@EndDate AS date) AND (@BranchNo = -1 OR m.Branch_No = @BranchNo)
+    GROUP BY pt.Pymnt_Type_ID, pt.ADesc, pt.EDesc
+    ORDER BY pt.Pymnt_Type_ID;
+END
+GO
+-- Purchases tax reports (per tax rate; the sub report lists the invoices of one rate).
+CREATE PROCEDURE [dbo].[Get_PurchasesTaxReport] @StartDate datetime = NULL, @EndDate datetime = NULL, @CompID int = NULL, @BranchID int = NULL
+AS
+BEGIN
+    SELECT ISNULL(s.Tax_Per, 0) AS Tax_Per,
+           SUM(s.Qty * s.Unit_Price * (1 - ISNULL(s.Discount_Per, 0))) AS NetValue,
+           SUM(s.Qty * s.Unit_Price * (1 - ISNULL(s.Discount_Per, 0)) * ISNULL(s.Tax_Per, 0)) AS TaxValue,
+           SUM(s.Qty * s.Unit_Price * (1 - ISNULL(s.Discount_Per, 0)) * (1 + ISNULL(s.Tax_Per, 0))) AS TotalValue
+    FROM MasterPurchase m INNER JOIN SlavePurchase s ON s.Purchase_No = m.Purchase_No AND s.BranchID = m.Branch_No
+    WHERE m.Sell_Date BETWEEN @StartDate AND @EndDate AND m.Company_No = @CompID AND m.Branch_No = @BranchID
+    GROUP BY ISNULL(s.Tax_Per, 0)
+    ORDER BY ISNULL(s.Tax_Per, 0);
+END
+GO
+CREATE PROCEDURE [dbo].[Get_PurchasesTaxSubReport] @StartDate datetime = NULL, @EndDate datetime = NULL, @CompID int = NULL, @BranchID int = NULL, @TaxType int = NULL
+AS
+BEGIN
+    SELECT m.Purchase_No, m.Sell_Date, m.SupplierInvoiceNumber, sp.Sup_Name, sp.Sup_TaxNumber,
+           SUM(s.Qty * s.Unit_Price * (1 - ISNULL(s.Discount_Per, 0))) AS NetValue,
+           SUM(s.Qty * s.Unit_Price * (1 - ISNULL(s.Discount_Per, 0)) * ISNULL(s.Tax_Per, 0)) AS TaxValue
+    FROM MasterPurchase m INNER JOIN SlavePurchase s ON s.Purchase_No = m.Purchase_No AND s.BranchID = m.Branch_No
+    LEFT OUTER JOIN Suppliers sp ON sp.Sup_ID = m.Supplier_No
+    WHERE m.Sell_Date BETWEEN @StartDate AND @EndDate AND m.Company_No = @CompID AND m.Branch_No = @BranchID
+      AND (@TaxType IS NULL OR @TaxType = -1 OR (@TaxType = 0 AND ISNULL(s.Tax_Per, 0) = 0) OR (@TaxType <> 0 AND ISNULL(s.Tax_Per, 0) <> 0))
+    GROUP BY m.Purchase_No, m.Sell_Date, m.SupplierInvoiceNumber, sp.Sup_Name, sp.Sup_TaxNumber
+    ORDER BY m.Sell_Date;
+END
+GO
+-- Sales and returns per payment type between two dates.
+CREATE PROCEDURE [dbo].[Get_VlaueOfSaleAndRetunsByPaymentsTypeAndRetuns] @date1 datetime = NULL, @date2 datetime = NULL, @BranchNo int = -1
+AS
+BEGIN
+    SELECT pt.Pymnt_Type_ID, pt.ADesc, pt.EDesc,
+           ISNULL((SELECT SUM(m.Paid_Value) FROM MasterInvoice m WHERE m.payment_type_No = pt.Pymnt_Type_ID
+                   AND m.Sell_Date BETWEEN CAST(@date1 AS date) AND CAST(@date2 AS date) AND (@BranchNo = -1 OR m.Branch_No = @BranchNo)), 0) AS SalesValue,
+           ISNULL((SELECT SUM(r.Qty * r.Sell_Price * (1 - ISNULL(r.Discount_Per, 0))) FROM MasterReturnsProduct mr
+                   INNER JOIN SlaveReturnsProduct r ON r.Slave_No = mr.Master_No AND r.PosNo = mr.point_No AND r.BranchNo = mr.Branch_No
+                   WHERE mr.PayType = pt.Pymnt_Type_ID AND CAST(mr.Return_Date AS date) BETWEEN CAST(@date1 AS date) AND CAST(@date2 AS date)
+                   AND (@BranchNo = -1 OR mr.Branch_No = @BranchNo)), 0) AS ReturnsValue
+    FROM PaymentsTypes pt
+    ORDER BY pt.Pymnt_Type_ID;
+END
+GO
+-- Customer statement: invoices (debit) and receipt vouchers (credit) in date order; the second
+-- result is the balance brought forward.
+CREATE PROCEDURE [dbo].[SP_StatmentOfAccount]
+    @Customer_No int = NULL, @FromDate datetime = NULL, @ToDate datetime = NULL, @BranchNo int = -1, @lang int = 0, @AllPaymentTypes bit = 1
+AS
+BEGIN
+    SELECT 1 AS vType, m.Invoice_No AS DocNo, m.Sell_Date AS DocDate, pt.ADesc, pt.EDesc, m.Paid_Value AS Debit, CAST(0 AS float) AS Credit
+    FROM MasterInvoice m LEFT OUTER JOIN PaymentsTypes pt ON pt.Pymnt_Type_ID = m.payment_type_No
+    WHERE m.Customer_No = @Customer_No AND m.Sell_Date BETWEEN CAST(@FromDate AS date) AND CAST(@ToDate AS date)
+      AND (@BranchNo = -1 OR m.Branch_No = @BranchNo) AND (@AllPaymentTypes = 1 OR m.payment_type_No = 7)
+    UNION ALL
+    SELECT 2, v.Receipt_Voucher_ID, v.Receipt_Voucher_Date, v.Statment, v.Statment, CAST(0 AS float), v.Receipt_Voucher_Val
+    FROM Receipt_Vouchers v
+    WHERE v.Receipt_From = @Customer_No AND v.Receipt_Voucher_Date BETWEEN @FromDate AND @ToDate AND (@BranchNo = -1 OR v.BranchID = @BranchNo)
+    ORDER BY DocDate, vType;
+    SELECT ISNULL((SELECT SUM(m.Paid_Value) FROM MasterInvoice m WHERE m.Customer_No = @Customer_No AND m.Sell_Date < CAST(@FromDate AS date)
+                   AND (@BranchNo = -1 OR m.Branch_No = @BranchNo) AND (@AllPaymentTypes = 1 OR m.payment_type_No = 7)), 0)
+         - ISNULL((SELECT SUM(v.Receipt_Voucher_Val) FROM Receipt_Vouchers v WHERE v.Receipt_From = @Customer_No AND v.Receipt_Voucher_Date < @FromDate
+                   AND (@BranchNo = -1 OR v.BranchID = @BranchNo)), 0) AS OpeningBalance;
+END
+GO
+-- Supplier statement: purchases (credit) and payment vouchers (debit); second result the opening balance.
+CREATE PROCEDURE [dbo].[SP_SupplierStatmentOfAccount] @Supplier_No int = NULL, @BranchID int = NULL, @FromDate datetime = NULL, @ToDate datetime = NULL
+AS
+BEGIN
+    SELECT 1 AS vType, m.Purchase_No AS DocNo, m.Sell_Date AS DocDate, m.SupplierInvoiceNumber AS Statment, CAST(0 AS float) AS Debit, m.Paid_Value AS Credit
+    FROM MasterPurchase m
+    WHERE m.Supplier_No = @Supplier_No AND m.Sell_Date BETWEEN @FromDate AND @ToDate AND (@BranchID IS NULL OR @BranchID = -1 OR m.Branch_No = @BranchID)
+    UNION ALL
+    SELECT 2, v.Pymnt_Vouch_ID, v.Pymnt_Vouch_Date, v.Statment, v.Pymnt_Vouch_Val, CAST(0 AS float)
+    FROM Payment_Vouchers v
+    WHERE v.Paid_To = @Supplier_No AND v.Pymnt_Vouch_Date BETWEEN @FromDate AND @ToDate AND (@BranchID IS NULL OR @BranchID = -1 OR v.BranchID = @BranchID)
+    ORDER BY DocDate, vType;
+    SELECT ISNULL((SELECT SUM(m.Paid_Value) FROM MasterPurchase m WHERE m.Supplier_No = @Supplier_No AND m.Sell_Date < @FromDate
+                   AND (@BranchID IS NULL OR @BranchID = -1 OR m.Branch_No = @BranchID)), 0)
+         - ISNULL((SELECT SUM(v.Pymnt_Vouch_Val) FROM Payment_Vouchers v WHERE v.Paid_To = @Supplier_No AND v.Pymnt_Vouch_Date < @FromDate
+                   AND (@BranchID IS NULL OR @BranchID = -1 OR v.BranchID = @BranchID)), 0) AS OpeningBalance;
+END
+GO
+-- Purchase invoice print (one purchase) and the purchases list report.
+CREATE PROCEDURE [dbo].[SP_PrintPurchases] @CompID int = NULL, @BranchID int = NULL, @Purchase_No int = NULL
+AS
+BEGIN
+    SELECT m.Purchase_No, m.Sell_Date, m.Sell_Time, m.SupplierInvoiceNumber, m.Note, m.Paid_Value, sp.Sup_Name, sp.Sup_TaxNumber,
+           s.IndexRow, s.Item_Barcode, s.Products_Desc, s.Qty, s.Unit_Price, s.Discount_Per, s.Tax_Per, s.Bouns, s.ExpiryDate,
+           s.Qty * s.Unit_Price * (1 - ISNULL(s.Discount_Per, 0)) AS NetValue,
+           s.Qty * s.Unit_Price * (1 - ISNULL(s.Discount_Per, 0)) * (1 + ISNULL(s.Tax_Per, 0)) AS TotalValue
+    FROM MasterPurchase m
+    INNER JOIN SlavePurchase s ON s.Purchase_No = m.Purchase_No AND s.BranchID = m.Branch_No AND s.CompID = m.Company_No
+    LEFT OUTER JOIN Suppliers sp ON sp.Sup_ID = m.Supplier_No
+    WHERE m.Purchase_No = @Purchase_No AND m.Company_No = @CompID AND m.Branch_No = @BranchID
+    ORDER BY s.IndexRow;
+END
+GO
+CREATE PROCEDURE [dbo].[SP_PrintTotalPurchases]
+    @CompID int = NULL, @BranchID int = NULL, @Date_From datetime = NULL, @Date_To datetime = NULL, @SupplierId int = -1,
+    @TransctionType int = -1, @GroupId int = -1, @Barcode nvarchar(50) = N'', @TaxPer float = -1, @PaymentType int = -1,
+    @InvoiceSupplierNo nvarchar(255) = N'', @PurchaseType int = -1
+AS
+BEGIN
+    SELECT m.Purchase_No, m.Sell_Date, m.SupplierInvoiceNumber, sp.Sup_Name, m.Purchase_type_No, m.PurchaseTypeID,
+           SUM(s.Qty * s.Unit_Price * (1 - ISNULL(s.Discount_Per, 0))) AS NetValue,
+           SUM(s.Qty * s.Unit_Price * (1 - ISNULL(s.Discount_Per, 0)) * ISNULL(s.Tax_Per, 0)) AS TaxValue,
+           SUM(s.Qty * s.Unit_Price * (1 - ISNULL(s.Discount_Per, 0)) * (1 + ISNULL(s.Tax_Per, 0))) AS TotalValue
+    FROM MasterPurchase m
+    INNER JOIN SlavePurchase s ON s.Purchase_No = m.Purchase_No AND s.BranchID = m.Branch_No
+    LEFT OUTER JOIN Suppliers sp ON sp.Sup_ID = m.Supplier_No
+    WHERE m.Company_No = @CompID AND m.Branch_No = @BranchID AND m.Sell_Date BETWEEN @Date_From AND @Date_To
+      AND (ISNULL(@SupplierId, -1) = -1 OR m.Supplier_No = @SupplierId)
+      AND (ISNULL(@TransctionType, -1) = -1 OR m.Purchase_Status_No = @TransctionType)
+      AND (ISNULL(@GroupId, -1) = -1 OR s.Sub_Cat_ID = @GroupId)
+      AND (ISNULL(@Barcode, N'') = N'' OR s.Item_Barcode = @Barcode)
+      AND (ISNULL(@TaxPer, -1) = -1 OR s.Tax_Per = @TaxPer)
+      AND (ISNULL(@PaymentType, -1) = -1 OR m.Purchase_type_No = @PaymentType)
+      AND (ISNULL(@InvoiceSupplierNo, N'') = N'' OR m.SupplierInvoiceNumber = @InvoiceSupplierNo)
+      AND (ISNULL(@PurchaseType, -1) = -1 OR m.PurchaseTypeID = @PurchaseType)
+    GROUP BY m.Purchase_No, m.Sell_Date, m.SupplierInvoiceNumber, sp.Sup_Name, m.Purchase_type_No, m.PurchaseTypeID
+    ORDER BY m.Sell_Date, m.Purchase_No;
+END
+GO
+-- Stock transfers between stores (TransDataAccess): @Types selects the action; inserts and
+-- deletes of lines move the quantity in MultiStoreQuantity. RETURN 1 when done.
+CREATE PROCEDURE [dbo].[Trans]
+    @Types nvarchar(50) = NULL, @Date datetime = NULL, @StoreTo int = NULL, @StoreFrom int = NULL, @Note nvarchar(255) = NULL,
+    @Master int = NULL, @Qty float = NULL, @Cost float = NULL, @Barcode nvarchar(50) = NULL, @ID int = NULL
+AS
+BEGIN
+    IF @Types = N'InsertMaster'
+    BEGIN
+        INSERT INTO Trans_Master (ID, TransDate, StoreFrom, StoreTo, Note)
+        SELECT ISNULL(MAX(ID), 0) + 1, @Date, @StoreFrom, @StoreTo, @Note FROM Trans_Master;
+        RETURN 1;
+    END
+    IF @Types = N'UpdateMaster'
+    BEGIN
+        UPDATE Trans_Master SET TransDate = @Date, StoreFrom = @StoreFrom, StoreTo = @StoreTo, Note = @Note WHERE ID = @Master;
+        RETURN 1;
+    END
+    IF @Types = N'InsertDetalis'
+    BEGIN
+        INSERT INTO Trans_Details (MasterID, Barcode, Qty, Cost) VALUES (@Master, @Barcode, @Qty, @Cost);
+        UPDATE MultiStoreQuantity SET P_Current_Qnty = ISNULL(P_Current_Qnty, 0) - @Qty WHERE ProductNo = @Barcode AND StoreNo = @StoreFrom;
+        IF EXISTS (SELECT 1 FROM MultiStoreQuantity WHERE ProductNo = @Barcode AND StoreNo = @StoreTo)
+            UPDATE MultiStoreQuantity SET P_Current_Qnty = ISNULL(P_Current_Qnty, 0) + @Qty WHERE ProductNo = @Barcode AND StoreNo = @StoreTo;
+        ELSE
+            INSERT INTO MultiStoreQuantity (ProductNo, StoreNo, P_Current_Qnty, P_Cost, CompID, BranchID)
+            SELECT TOP 1 @Barcode, @StoreTo, @Qty, @Cost, CompID, BranchID FROM Stores WHERE Store_ID = @StoreTo;
+        RETURN 1;
+    END
+    IF @Types = N'UpdateDetalis'
+    BEGIN
+        UPDATE Trans_Details SET Qty = @Qty, Cost = @Cost WHERE MasterID = @Master AND Barcode = @Barcode;
+        RETURN 1;
+    END
+    IF @Types = N'DeleteDetalis'
+    BEGIN
+        DELETE FROM Trans_Details WHERE ID = @ID;
+        UPDATE MultiStoreQuantity SET P_Current_Qnty = ISNULL(P_Current_Qnty, 0) + @Qty WHERE ProductNo = @Barcode AND StoreNo = @StoreFrom;
+        UPDATE MultiStoreQuantity SET P_Current_Qnty = ISNULL(P_Current_Qnty, 0) - @Qty WHERE ProductNo = @Barcode AND StoreNo = @StoreTo;
+        RETURN 1;
+    END
+    IF @Types = N'DeleteMaster'
+    BEGIN
+        DELETE FROM Trans_Details WHERE MasterID = @Master;
+        DELETE FROM Trans_Master WHERE ID = @Master;
+        RETURN 1;
+    END
+    IF @Types = N'SelectMax'
+    BEGIN
+        SELECT ISNULL(MAX(ID), 0) AS MaxID FROM Trans_Master;
+        RETURN 0;
+    END
+    IF @Types = N'SelectMasterbyID'
+    BEGIN
+        SELECT * FROM Trans_Master WHERE ID = @Master;
+        RETURN 0;
+    END
+    IF @Types = N'SelectDetalisByMaster'
+    BEGIN
+        SELECT d.ID, d.MasterID, d.Barcode, p.P_ADesc, p.P_EDesc, d.Qty, d.Cost, d.Qty * d.Cost AS Total
+        FROM Trans_Details d LEFT OUTER JOIN Products p ON p.P_Barcode = d.Barcode
+        WHERE d.MasterID = @Master ORDER BY d.ID;
+        RETURN 0;
+    END
+    IF @Types = N'SelectAllMaster'
+    BEGIN
+        SELECT * FROM Trans_Master ORDER BY ID;
+        RETURN 0;
+    END
+    IF @Types = N'GetAllDataByMasterID'
+    BEGIN
+        SELECT m.ID, m.TransDate, m.Note, sf.Store_AName AS FromStoreAName, sf.Store_EName AS FromStoreEName,
+               st.Store_AName AS ToStoreAName, st.Store_EName AS ToStoreEName,
+               d.Barcode, p.P_ADesc, p.P_EDesc, d.Qty, d.Cost, d.Qty * d.Cost AS Total
+        FROM Trans_Master m INNER JOIN Trans_Details d ON d.MasterID = m.ID
+        LEFT OUTER JOIN Products p ON p.P_Barcode = d.Barcode
+        LEFT OUTER JOIN Stores sf ON sf.Store_ID = @StoreFrom
+        LEFT OUTER JOIN Stores st ON st.Store_ID = @StoreTo
+        WHERE m.ID = @Master ORDER BY d.ID;
+        RETURN 0;
+    END
+    IF @Types = N'GetQtyFromM3radAndMulti'
+    BEGIN
+        SELECT ISNULL(SUM(P_Current_Qnty), 0) AS Qty FROM MultiStoreQuantity WHERE ProductNo = @Barcode AND StoreNo = @StoreFrom;
+        SELECT ISNULL(SUM(P_Current_Qnty), 0) AS Qty FROM MultiStoreQuantity WHERE ProductNo = @Barcode AND StoreNo = @StoreTo;
+        RETURN 0;
+    END
+    RETURN 0;
+END
+GO
+-- Instalment sales (004 Premiums): master Tbl_Premiums, instalments Tbl_SlavePremium.
+CREATE PROCEDURE [dbo].[SP_Premium]
+    @Type nvarchar(50) = NULL, @CustomerID int = NULL, @PremiumDate datetime = NULL, @FirstPaid float = NULL, @PaidValue float = NULL,
+    @PremiumCounts float = NULL, @PremiumValue float = NULL, @VoucherNo nvarchar(255) = NULL, @ID int = NULL, @MasterID int = NULL,
+    @SlavePremiumDate datetime = NULL, @SlavePremiumValue float = NULL, @Payback float = NULL, @SlaveID int = NULL,
+    @FromDate datetime = NULL, @ToDate datetime = NULL
+AS
+BEGIN
+    DECLARE @NewID int;
+    IF @Type = N'InsertMaster'
+    BEGIN
+        SELECT @NewID = ISNULL(MAX(ID), 0) + 1 FROM Tbl_Premiums;
+        INSERT INTO Tbl_Premiums (ID, CustomerID, PremiumDate, FirstPaid, PaidValue, PremiumCounts, PremiumValue, VoucherNo)
+        VALUES (@NewID, @CustomerID, @PremiumDate, @FirstPaid, @PaidValue, @PremiumCounts, @PremiumValue, @VoucherNo);
+        SELECT @NewID;
+        RETURN;
+    END
+    IF @Type = N'UpdateMaster'
+    BEGIN
+        UPDATE Tbl_Premiums SET CustomerID = @CustomerID, PremiumDate = @PremiumDate, FirstPaid = @FirstPaid, PaidValue = @PaidValue,
+            PremiumCounts = @PremiumCounts, PremiumValue = @PremiumValue, VoucherNo = @VoucherNo
+        WHERE ID = @ID;
+        RETURN;
+    END
+    IF @Type = N'InsertSlave'
+    BEGIN
+        SELECT @NewID = ISNULL(MAX(ID), 0) + 1 FROM Tbl_SlavePremium;
+        INSERT INTO Tbl_SlavePremium (ID, MasterID, PremiumDate, PremiumValue, Payback)
+        VALUES (@NewID, @MasterID, @SlavePremiumDate, @SlavePremiumValue, @Payback);
+        SELECT @NewID;
+        RETURN;
+    END
+    IF @Type = N'UpdateSlave'
+    BEGIN
+        UPDATE Tbl_SlavePremium SET PremiumDate = @SlavePremiumDate, PremiumValue = @SlavePremiumValue, Payback = @Payback
+        WHERE ID = @SlaveID AND MasterID = @MasterID;
+        RETURN;
+    END
+    IF @Type = N'GetSlavePremiums'
+    BEGIN
+        SELECT * FROM Tbl_SlavePremium WHERE MasterID = @ID ORDER BY PremiumDate;
+        RETURN;
+    END
+    IF @Type = N'GetTotalValue'
+    BEGIN
+        SELECT ISNULL(SUM(p.PremiumValue), 0) AS TotalValue, ISNULL(SUM(p.PaidValue), 0) AS PaidValue,
+               ISNULL((SELECT SUM(s.PremiumValue) FROM Tbl_SlavePremium s INNER JOIN Tbl_Premiums p2 ON p2.ID = s.MasterID
+                       WHERE p2.CustomerID = @CustomerID AND s.Payback = 0), 0) AS RemainingValue
+        FROM Tbl_Premiums p WHERE p.CustomerID = @CustomerID;
+        RETURN;
+    END
+    IF @Type = N'GetPremiumForRptBydateAndCust'
+    BEGIN
+        SELECT p.ID, c.Cust_Name, c.Cust_Phone, p.VoucherNo, s.PremiumDate, s.PremiumValue, s.Payback
+        FROM Tbl_Premiums p INNER JOIN Tbl_SlavePremium s ON s.MasterID = p.ID
+        LEFT OUTER JOIN Customers c ON c.Cust_ID = p.CustomerID
+        WHERE (p.CustomerID = @CustomerID OR ISNULL(@CustomerID, -1) = -1) AND s.PremiumDate BETWEEN @FromDate AND @ToDate
+        ORDER BY s.PremiumDate;
+        RETURN;
+    END
 END
 GO
