@@ -546,8 +546,8 @@ CREATE TABLE [dbo].[Customers] (
     [StartDate] datetime NULL,
     [TaxType] int NULL DEFAULT 0,
     [ZIP_ID] int NULL DEFAULT 0,
-    [IsActive] bit NULL DEFAULT 0,
-    [Cust_Points] float NULL DEFAULT 0
+    [Password] nvarchar(255) NULL,
+    [CustLang] int NULL DEFAULT 0
 );
 GO
 CREATE TABLE [dbo].[Customers_Tree] (
@@ -561,7 +561,14 @@ CREATE TABLE [dbo].[CustomerService] (
     [MaintanceCost] float NULL DEFAULT 0,
     [MaintanceState] nvarchar(255) NULL,
     [OutLetId] nvarchar(255) NULL,
-    [WithMaintance] bit NULL DEFAULT 0
+    [WithMaintance] bit NULL DEFAULT 0,
+    [Id] int NULL DEFAULT 0,
+    [ServiceDate] datetime NULL,
+    [Notes] nvarchar(max) NULL,
+    [Duration] decimal(18,3) NULL DEFAULT 0,
+    [AnnulMaintence] decimal(18,3) NULL DEFAULT 0,
+    [MaintStartDate] datetime NULL,
+    [MaitanceEndDate] datetime NULL
 );
 GO
 CREATE TABLE [dbo].[CustomersGroups] (
@@ -777,7 +784,8 @@ CREATE TABLE [dbo].[Hold_Table] (
     [Hold_Status] int NULL DEFAULT 0,
     [HoldTime] datetime NULL,
     [PointNo] int NULL DEFAULT 0,
-    [SortedNo] int NULL DEFAULT 0
+    [SortedNo] int NULL DEFAULT 0,
+    [IsExclude] bit NULL DEFAULT 0
 );
 GO
 CREATE TABLE [dbo].[InvoiceToTarnsAction] (
@@ -821,7 +829,10 @@ GO
 CREATE TABLE [dbo].[MaintenceCost] (
     [BranchId] nvarchar(255) NULL,
     [ID] int NULL DEFAULT 0,
-    [OutLetId] nvarchar(255) NULL
+    [OutLetId] nvarchar(255) NULL,
+    [RecievedAmount] decimal(18,3) NULL DEFAULT 0,
+    [DateRecievedAmount] datetime NULL,
+    [Notes] nvarchar(max) NULL
 );
 GO
 CREATE TABLE [dbo].[MasterInvoice] (
@@ -2396,19 +2407,20 @@ CREATE TABLE [dbo].[MaterialBalanceSettings] (
     [PCharCount] nvarchar(50) NULL
 );
 GO
-CREATE TABLE [dbo].[Transfers] (
+CREATE TABLE [dbo].[Trans_Master] (
     [ID] int NULL DEFAULT 0,
-    [Master] int NULL DEFAULT 0,
-    [Types] nvarchar(50) NULL,
     [TransDate] datetime NULL,
-    [StoreTo] int NULL DEFAULT 0,
     [StoreFrom] int NULL DEFAULT 0,
-    [Note] nvarchar(255) NULL,
+    [StoreTo] int NULL DEFAULT 0,
+    [Note] nvarchar(255) NULL
+);
+GO
+CREATE TABLE [dbo].[Trans_Details] (
+    [ID] int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [MasterID] int NULL DEFAULT 0,
     [Barcode] nvarchar(50) NULL,
     [Qty] float NULL DEFAULT 0,
-    [Cost] float NULL DEFAULT 0,
-    [CompID] int NULL DEFAULT 0,
-    [BranchID] int NULL DEFAULT 0
+    [Cost] float NULL DEFAULT 0
 );
 
 GO
@@ -4637,5 +4649,576 @@ BEGIN
         ORDER BY s.PremiumDate;
         RETURN;
     END
+END
+GO
+
+-- Ledger entry of one sales invoice (AccountDataAccess.InsertTranDay): cash debit, sales and
+-- tax credits under the invoice voucher type. RETURN 1 when written.
+CREATE PROCEDURE [dbo].[InsertTranDay]
+    @InvNO int = NULL, @SettingVtinv int = NULL, @SettingCashAccount nvarchar(450) = NULL, @Sell_Date datetime = NULL,
+    @PaidValue float = NULL, @Month int = NULL, @year int = NULL, @SettingTax16 nvarchar(450) = NULL, @Tax float = NULL,
+    @SettingSalesAccount nvarchar(450) = NULL, @Tot float = NULL
+AS
+BEGIN
+    DELETE FROM Acc_Tran_day WHERE VoutcherTypeNo = @SettingVtinv AND Vo_no = @InvNO;
+    INSERT INTO Acc_Tran_day (VoutcherTypeNo, Vo_no, TranNumber, Vo_date, AccountDetailNO, Debt, Credit, Month, Year, Subject, CompanyID, BranchID)
+    VALUES (@SettingVtinv, @InvNO, 1, @Sell_Date, @SettingCashAccount, @PaidValue, 0, @Month, @year, N'Invoice ' + CAST(@InvNO AS nvarchar(20)), 1, 1);
+    INSERT INTO Acc_Tran_day (VoutcherTypeNo, Vo_no, TranNumber, Vo_date, AccountDetailNO, Debt, Credit, Month, Year, Subject, CompanyID, BranchID)
+    VALUES (@SettingVtinv, @InvNO, 2, @Sell_Date, @SettingSalesAccount, 0, @Tot, @Month, @year, N'Invoice ' + CAST(@InvNO AS nvarchar(20)), 1, 1);
+    IF ISNULL(@Tax, 0) <> 0
+        INSERT INTO Acc_Tran_day (VoutcherTypeNo, Vo_no, TranNumber, Vo_date, AccountDetailNO, Debt, Credit, Month, Year, Subject, CompanyID, BranchID)
+        VALUES (@SettingVtinv, @InvNO, 3, @Sell_Date, @SettingTax16, 0, @Tax, @Month, @year, N'Invoice ' + CAST(@InvNO AS nvarchar(20)), 1, 1);
+    RETURN 1;
+END
+GO
+-- Stock quantities per store (PrintCrystalReport: stock reports). @MasterStore 1 gives the
+-- product's own quantity, 0 the quantity per store; 0 for @Cat_No/@P_SubCat_No means all.
+CREATE PROCEDURE [dbo].[Get_QtyINStore] @MasterStore bit = 0, @P_SubCat_No int = 0, @Cat_No int = 0, @CompID int = NULL, @BranchID int = NULL
+AS
+BEGIN
+    IF @MasterStore = 1
+        SELECT p.P_Store_No, p.P_ID, p.P_Store_No AS StoreNo, ISNULL(p.P_Cost, 0) AS avgNew, ISNULL(p.P_Current_Qnty, 0) AS SCQTY,
+               ISNULL(p.P_Current_Qnty, 0) AS SQty, p.P_ADesc AS name, p.P_EDesc, p.P_Barcode
+        FROM Products p
+        WHERE p.CompID = @CompID AND p.BranchID = @BranchID
+          AND (ISNULL(@Cat_No, 0) = 0 OR p.P_Cat_No = @Cat_No) AND (ISNULL(@P_SubCat_No, 0) = 0 OR p.P_SubCat_No = @P_SubCat_No)
+        ORDER BY p.P_ID;
+    ELSE
+        SELECT p.P_Store_No, p.P_ID, q.StoreNo, ISNULL(q.P_Cost, 0) AS avgNew, ISNULL(p.P_Current_Qnty, 0) AS SCQTY,
+               ISNULL(q.P_Current_Qnty, 0) AS SQty, p.P_ADesc AS name, p.P_EDesc, p.P_Barcode
+        FROM Products p INNER JOIN MultiStoreQuantity q ON q.ProductNo = p.P_ID AND q.CompID = p.CompID AND q.BranchID = p.BranchID
+        WHERE p.CompID = @CompID AND p.BranchID = @BranchID
+          AND (ISNULL(@Cat_No, 0) = 0 OR p.P_Cat_No = @Cat_No) AND (ISNULL(@P_SubCat_No, 0) = 0 OR p.P_SubCat_No = @P_SubCat_No)
+        ORDER BY p.P_ID, q.StoreNo;
+END
+GO
+-- Quantities bought, sold and returned per item between two dates.
+CREATE PROCEDURE [dbo].[Get_QtyINStoreBetwennToDate] @d1 date = NULL, @D2 date = NULL, @Branch_No int = NULL
+AS
+BEGIN
+    SELECT p.P_ID, p.P_Barcode, p.P_ADesc, p.P_EDesc,
+           ISNULL((SELECT SUM(s.Qty) FROM SlavePurchase s INNER JOIN MasterPurchase m ON m.Purchase_No = s.Purchase_No AND m.Branch_No = s.BranchID
+                   WHERE s.Item_Barcode = p.P_Barcode AND m.Branch_No = @Branch_No AND CAST(m.Sell_Date AS date) BETWEEN @d1 AND @D2), 0) AS PurchaseQty,
+           ISNULL((SELECT SUM(s.Qty) FROM SlaveInv s INNER JOIN MasterInvoice m ON m.Invoice_No = s.Inv_No AND m.point_No = s.POSNo AND m.Branch_No = s.BranchNo
+                   WHERE s.Item_Barcode = p.P_Barcode AND m.Branch_No = @Branch_No AND m.Sell_Date BETWEEN @d1 AND @D2), 0) AS SalesQty,
+           ISNULL((SELECT SUM(r.Qty) FROM SlaveReturnsProduct r INNER JOIN MasterReturnsProduct mr ON mr.Master_No = r.Slave_No AND mr.point_No = r.PosNo AND mr.Branch_No = r.BranchNo
+                   WHERE r.Item_Barcode = p.P_Barcode AND mr.Branch_No = @Branch_No AND CAST(mr.Return_Date AS date) BETWEEN @d1 AND @D2), 0) AS ReturnQty,
+           ISNULL(p.P_Current_Qnty, 0) AS CurrentQty
+    FROM Products p
+    WHERE p.BranchID = @Branch_No
+    ORDER BY p.P_ID;
+END
+GO
+-- Movements of one item (purchases in, sales out, returns in) between two dates.
+CREATE PROCEDURE [dbo].[SP_GetItemTransaction]
+    @ItemNo nvarchar(50) = NULL, @StoreNo int = NULL, @FromDate datetime = NULL, @ToDate datetime = NULL, @BranchID int = NULL, @CompID int = NULL
+AS
+BEGIN
+    SELECT N'Purchase' AS TransType, m.Purchase_No AS DocNo, m.Sell_Date AS DocDate, s.Qty AS QtyIn, CAST(0 AS float) AS QtyOut, s.Unit_Price AS Price
+    FROM MasterPurchase m INNER JOIN SlavePurchase s ON s.Purchase_No = m.Purchase_No AND s.BranchID = m.Branch_No
+    WHERE s.Item_Barcode = @ItemNo AND m.Branch_No = @BranchID AND m.Company_No = @CompID AND m.Sell_Date BETWEEN @FromDate AND @ToDate
+      AND (ISNULL(@StoreNo, 0) = 0 OR m.Store_No = @StoreNo)
+    UNION ALL
+    SELECT N'Sale', m.Invoice_No, m.Sell_Date, CAST(0 AS float), s.Qty, s.Sell_Price
+    FROM MasterInvoice m INNER JOIN SlaveInv s ON s.Inv_No = m.Invoice_No AND s.POSNo = m.point_No AND s.BranchNo = m.Branch_No
+    WHERE s.Item_Barcode = @ItemNo AND m.Branch_No = @BranchID AND m.Sell_Date BETWEEN CAST(@FromDate AS date) AND CAST(@ToDate AS date)
+      AND (ISNULL(@StoreNo, 0) = 0 OR m.Store_No = @StoreNo)
+    UNION ALL
+    SELECT N'Return', mr.Master_No, mr.Return_Date, r.Qty, CAST(0 AS float), r.Sell_Price
+    FROM MasterReturnsProduct mr INNER JOIN SlaveReturnsProduct r ON r.Slave_No = mr.Master_No AND r.PosNo = mr.point_No AND r.BranchNo = mr.Branch_No
+    WHERE r.Item_Barcode = @ItemNo AND mr.Branch_No = @BranchID AND mr.Return_Date BETWEEN @FromDate AND @ToDate
+      AND (ISNULL(@StoreNo, 0) = 0 OR mr.Store_No = @StoreNo)
+    ORDER BY DocDate;
+END
+GO
+-- Purchase prices of one item from each supplier between two dates.
+CREATE PROCEDURE [dbo].[SP_GetSuppliersCompare]
+    @ItemNo nvarchar(50) = NULL, @FromDate datetime = NULL, @ToDate datetime = NULL, @StoreNo int = NULL, @WithTax int = 0, @BranchID int = NULL, @CompID int = NULL
+AS
+BEGIN
+    SELECT sp.Sup_ID, sp.Sup_Name, COUNT(*) AS PurchaseCount, SUM(s.Qty) AS Qty,
+           MIN(CASE WHEN @WithTax = 1 THEN s.Unit_Price * (1 + ISNULL(s.Tax_Per, 0)) ELSE s.Unit_Price END) AS MinPrice,
+           MAX(CASE WHEN @WithTax = 1 THEN s.Unit_Price * (1 + ISNULL(s.Tax_Per, 0)) ELSE s.Unit_Price END) AS MaxPrice,
+           AVG(CASE WHEN @WithTax = 1 THEN s.Unit_Price * (1 + ISNULL(s.Tax_Per, 0)) ELSE s.Unit_Price END) AS AvgPrice
+    FROM MasterPurchase m INNER JOIN SlavePurchase s ON s.Purchase_No = m.Purchase_No AND s.BranchID = m.Branch_No
+    INNER JOIN Suppliers sp ON sp.Sup_ID = m.Supplier_No
+    WHERE s.Item_Barcode = @ItemNo AND m.Branch_No = @BranchID AND m.Company_No = @CompID AND m.Sell_Date BETWEEN @FromDate AND @ToDate
+      AND (ISNULL(@StoreNo, 0) = 0 OR m.Store_No = @StoreNo)
+    GROUP BY sp.Sup_ID, sp.Sup_Name
+    ORDER BY AvgPrice;
+END
+GO
+-- Stocktaking (inventory count) report: quantity per item and store with its value.
+CREATE PROCEDURE [dbo].[SP_GetJard]
+    @ReportType nvarchar(50) = NULL, @FDate datetime = NULL, @TDate datetime = NULL, @Store int = 0, @ItemGroup int = 0,
+    @Barcode nvarchar(50) = N'', @CompID int = NULL, @BranchID int = NULL
+AS
+BEGIN
+    SELECT p.P_ID, p.P_Barcode, p.P_ADesc, p.P_EDesc, q.StoreNo, s.Store_AName, s.Store_EName,
+           ISNULL(q.P_Current_Qnty, 0) AS Qty, ISNULL(q.P_Cost, p.P_Cost) AS Cost,
+           ISNULL(q.P_Current_Qnty, 0) * ISNULL(q.P_Cost, ISNULL(p.P_Cost, 0)) AS TotalCost, p.P_Price1
+    FROM Products p
+    INNER JOIN MultiStoreQuantity q ON q.ProductNo = p.P_ID AND q.CompID = p.CompID AND q.BranchID = p.BranchID
+    LEFT OUTER JOIN Stores s ON s.Store_ID = q.StoreNo AND s.CompID = q.CompID
+    WHERE p.CompID = @CompID AND p.BranchID = @BranchID
+      AND (ISNULL(@Store, 0) = 0 OR q.StoreNo = @Store) AND (ISNULL(@ItemGroup, 0) = 0 OR p.P_SubCat_No = @ItemGroup)
+      AND (ISNULL(@Barcode, N'') = N'' OR p.P_Barcode = @Barcode)
+    ORDER BY q.StoreNo, p.P_ID;
+END
+GO
+-- Products whose validity ends within @NoOfDays days.
+CREATE PROCEDURE [dbo].[SP_GetItemExpiary] @NoOfDays int = 0
+AS
+BEGIN
+    SELECT P_ID, P_Barcode, P_ADesc, P_EDesc, P_Current_Qnty, DateValidPeriod,
+           DATEDIFF(day, CAST(GETDATE() AS date), DateValidPeriod) AS RemainingDays
+    FROM Products
+    WHERE DateValidPeriod IS NOT NULL AND DATEDIFF(day, CAST(GETDATE() AS date), DateValidPeriod) <= @NoOfDays
+    ORDER BY DateValidPeriod;
+END
+GO
+-- Credit customers' open amounts by age (credit invoices less receipts).
+CREATE PROCEDURE [dbo].[SP_GetAgingCreditCustomer] @FromDate datetime = NULL, @ToDate datetime = NULL
+AS
+BEGIN
+    SELECT c.Cust_ID, c.Cust_Name, c.Cust_Phone,
+           SUM(CASE WHEN DATEDIFF(day, m.Sell_Date, @ToDate) <= 30 THEN m.Paid_Value ELSE 0 END) AS Days30,
+           SUM(CASE WHEN DATEDIFF(day, m.Sell_Date, @ToDate) > 30 AND DATEDIFF(day, m.Sell_Date, @ToDate) <= 60 THEN m.Paid_Value ELSE 0 END) AS Days60,
+           SUM(CASE WHEN DATEDIFF(day, m.Sell_Date, @ToDate) > 60 AND DATEDIFF(day, m.Sell_Date, @ToDate) <= 90 THEN m.Paid_Value ELSE 0 END) AS Days90,
+           SUM(CASE WHEN DATEDIFF(day, m.Sell_Date, @ToDate) > 90 THEN m.Paid_Value ELSE 0 END) AS DaysOver90,
+           SUM(m.Paid_Value) AS TotalCredit,
+           ISNULL((SELECT SUM(v.Receipt_Voucher_Val) FROM Receipt_Vouchers v WHERE v.Receipt_From = c.Cust_ID
+                   AND v.Receipt_Voucher_Date BETWEEN @FromDate AND @ToDate), 0) AS TotalReceipts
+    FROM MasterInvoice m INNER JOIN Customers c ON c.Cust_ID = m.Customer_No
+    WHERE m.payment_type_No = 7 AND m.Sell_Date BETWEEN CAST(@FromDate AS date) AND CAST(@ToDate AS date)
+    GROUP BY c.Cust_ID, c.Cust_Name, c.Cust_Phone
+    ORDER BY c.Cust_Name;
+END
+GO
+-- Sales per customer between two dates (@Type: payment type, -1 all; @Cust -1 all).
+CREATE PROCEDURE [dbo].[SP_InvoicCust] @date1 datetime = NULL, @date2 datetime = NULL, @Type int = -1, @Cust int = -1, @BranchNo int = -1
+AS
+BEGIN
+    SELECT m.Invoice_No, m.Sell_Date, CONVERT(nvarchar(15), m.Sell_Time, 8) AS Sell_Time, c.Cust_ID, c.Cust_Name, pt.ADesc, pt.EDesc, m.Paid_Value
+    FROM MasterInvoice m INNER JOIN Customers c ON c.Cust_ID = m.Customer_No
+    LEFT OUTER JOIN PaymentsTypes pt ON pt.Pymnt_Type_ID = m.payment_type_No
+    WHERE m.Sell_Date BETWEEN CAST(@date1 AS date) AND CAST(@date2 AS date)
+      AND (ISNULL(@Type, -1) = -1 OR m.payment_type_No = @Type) AND (ISNULL(@Cust, -1) = -1 OR m.Customer_No = @Cust)
+      AND (ISNULL(@BranchNo, -1) = -1 OR m.Branch_No = @BranchNo)
+    ORDER BY c.Cust_Name, m.Sell_Time;
+END
+GO
+CREATE PROCEDURE [dbo].[SP_InvoicCust2] @date1 datetime = NULL, @date2 datetime = NULL, @Cust int = -1, @CustomerGroups int = -1, @BranchNo int = -1
+AS
+BEGIN
+    SELECT c.Cust_ID, c.Cust_Name, g.Cust_Group_Name, COUNT(m.Invoice_No) AS InvoiceCount, SUM(m.Paid_Value) AS Paid_Value
+    FROM MasterInvoice m INNER JOIN Customers c ON c.Cust_ID = m.Customer_No
+    LEFT OUTER JOIN CustomersGroups g ON g.Cust_Group_ID = c.Cust_Grp_No AND g.BranchID = c.BranchID
+    WHERE m.Sell_Date BETWEEN CAST(@date1 AS date) AND CAST(@date2 AS date)
+      AND (ISNULL(@Cust, -1) = -1 OR m.Customer_No = @Cust) AND (ISNULL(@CustomerGroups, -1) = -1 OR c.Cust_Grp_No = @CustomerGroups)
+      AND (ISNULL(@BranchNo, -1) = -1 OR m.Branch_No = @BranchNo)
+    GROUP BY c.Cust_ID, c.Cust_Name, g.Cust_Group_Name
+    ORDER BY c.Cust_Name;
+END
+GO
+-- Products with their supplier, by sub and main category (0 = all).
+CREATE PROCEDURE [dbo].[SP_prodectWithSuppler] @Sub int = 0, @main int = 0, @CompID int = NULL, @BranchID int = NULL
+AS
+BEGIN
+    SELECT p.P_ID, p.P_Barcode, p.P_ADesc, p.P_EDesc, p.P_Cost, p.P_Price1, p.P_Current_Qnty, sp.Sup_ID, sp.Sup_Name
+    FROM Products p LEFT OUTER JOIN Suppliers sp ON sp.Sup_ID = p.SupplierNo
+    WHERE p.CompID = @CompID AND p.BranchID = @BranchID
+      AND (ISNULL(@Sub, 0) = 0 OR p.P_SubCat_No = @Sub) AND (ISNULL(@main, 0) = 0 OR p.P_Cat_No = @main)
+    ORDER BY sp.Sup_Name, p.P_ID;
+END
+GO
+-- Quantity in stock per product of one sub category.
+CREATE PROCEDURE [dbo].[SpSelectQtySub] @SubCat int = NULL
+AS
+BEGIN
+    SELECT P_ID, P_Barcode, P_ADesc, P_EDesc, ISNULL(P_Current_Qnty, 0) AS P_Current_Qnty, P_Cost, P_Price1
+    FROM Products WHERE P_SubCat_No = @SubCat ORDER BY P_ID;
+END
+GO
+-- Sales per tax rate and sub category with the average price (@Tax_Per/@SubCate -1 = all).
+CREATE PROCEDURE [dbo].[SP_Select_TotalSales_ByAvergage]
+    @StartDate datetime = NULL, @EndDate datetime = NULL, @BranchNo int = -1, @Tax_Per float = -1, @SubCate int = -1
+AS
+BEGIN
+    SELECT s.Item_Barcode, MAX(s.Ptoducts_Desc) AS Ptoducts_Desc, s.Sub_Cat_ID, s.Tax_Per, SUM(s.Qty) AS Qty,
+           SUM(s.Qty * s.Sell_Price * (1 - ISNULL(s.Discount_Per, 0))) AS Total,
+           SUM(s.Qty * s.Sell_Price * (1 - ISNULL(s.Discount_Per, 0))) / CASE WHEN SUM(s.Qty) = 0 THEN 1 ELSE SUM(s.Qty) END AS AvgPrice
+    FROM MasterInvoice m INNER JOIN SlaveInv s ON s.Inv_No = m.Invoice_No AND s.POSNo = m.point_No AND s.BranchNo = m.Branch_No
+    WHERE m.Sell_Time BETWEEN @StartDate AND @EndDate AND (ISNULL(@BranchNo, -1) = -1 OR m.Branch_No = @BranchNo)
+      AND (ISNULL(@Tax_Per, -1) = -1 OR s.Tax_Per = @Tax_Per) AND (ISNULL(@SubCate, -1) = -1 OR s.Sub_Cat_ID = @SubCate)
+    GROUP BY s.Item_Barcode, s.Sub_Cat_ID, s.Tax_Per
+    ORDER BY s.Sub_Cat_ID, s.Item_Barcode;
+END
+GO
+CREATE PROCEDURE [dbo].[SP_Select_TotalSales_ByAvergageSummary]
+    @StartDate datetime = NULL, @EndDate datetime = NULL, @BranchNo int = -1, @Tax_Per float = -1, @SubCate int = -1
+AS
+BEGIN
+    SELECT s.Sub_Cat_ID, MAX(sc.Sub_Cat_ADesc) AS Sub_Cat_ADesc, MAX(sc.Sub_Cat_EDesc) AS Sub_Cat_EDesc, SUM(s.Qty) AS Qty,
+           SUM(s.Qty * s.Sell_Price * (1 - ISNULL(s.Discount_Per, 0))) AS Total
+    FROM MasterInvoice m INNER JOIN SlaveInv s ON s.Inv_No = m.Invoice_No AND s.POSNo = m.point_No AND s.BranchNo = m.Branch_No
+    LEFT OUTER JOIN SubCategories sc ON sc.Sub_Cat_ID = s.Sub_Cat_ID AND sc.BranchID = m.Branch_No
+    WHERE m.Sell_Time BETWEEN @StartDate AND @EndDate AND (ISNULL(@BranchNo, -1) = -1 OR m.Branch_No = @BranchNo)
+      AND (ISNULL(@Tax_Per, -1) = -1 OR s.Tax_Per = @Tax_Per) AND (ISNULL(@SubCate, -1) = -1 OR s.Sub_Cat_ID = @SubCate)
+    GROUP BY s.Sub_Cat_ID
+    ORDER BY s.Sub_Cat_ID;
+END
+GO
+-- Serial numbers: where a serial went (sales) and where it came from (purchases).
+CREATE PROCEDURE [dbo].[SP_SelectSerialMove] @Prodact nvarchar(255) = NULL
+AS
+BEGIN
+    SELECT sm.SerialNumberID, sm.Prodact, sm.Inv_No, m.Sell_Date AS Inv_Date, sm.Rinv_no, sm.Vou_No, sm.RVou_No
+    FROM SerialMove sm LEFT OUTER JOIN MasterInvoice m ON m.Invoice_No = sm.Inv_No
+    WHERE sm.Prodact = @Prodact AND ISNULL(sm.Inv_No, 0) <> 0
+    ORDER BY sm.SerialNumberID;
+END
+GO
+CREATE PROCEDURE [dbo].[SP_SelectSerialMovePur] @Prodact nvarchar(255) = NULL
+AS
+BEGIN
+    SELECT sm.SerialNumberID, sm.Prodact, sm.Vou_No, mp.Sell_Date AS Vou_Date, sm.RVou_No
+    FROM SerialMove sm LEFT OUTER JOIN MasterPurchase mp ON mp.Purchase_No = sm.Vou_No
+    WHERE sm.Prodact = @Prodact AND ISNULL(sm.Vou_No, 0) <> 0
+    ORDER BY sm.SerialNumberID;
+END
+GO
+-- Delivery drivers (DriversData): the users marked as drivers (Phone_No 'd'/'D').
+CREATE PROCEDURE [dbo].[SP_Drivers] @Type nvarchar(50) = NULL
+AS
+BEGIN
+    SELECT Users_ID, User_Full_Name, User_Login_Name, EndShift FROM Users
+    WHERE Phone_No IN (N'd', N'D') ORDER BY User_Full_Name;
+END
+GO
+-- Cost of the goods of one purchase with its bonus quantity spread over the paid quantity.
+CREATE PROCEDURE [dbo].[SP_UpdateProductCostsWithBouns] @Barcode nvarchar(50) = NULL, @CompID int = NULL, @BranchID int = NULL, @StoreNo int = NULL
+AS
+BEGIN
+    DECLARE @Qty float, @Value float;
+    SELECT @Qty = SUM(Qty + ISNULL(Bouns, 0)), @Value = SUM(Qty * Unit_Price * (1 - ISNULL(Discount_Per, 0)))
+    FROM SlavePurchase WHERE Item_Barcode = @Barcode AND CompID = @CompID AND BranchID = @BranchID;
+    IF ISNULL(@Qty, 0) = 0 RETURN;
+    UPDATE Products SET P_Cost = @Value / @Qty, lastcost = @Value / @Qty WHERE P_Barcode = @Barcode AND CompID = @CompID AND BranchID = @BranchID;
+    UPDATE MultiStoreQuantity SET P_Cost = @Value / @Qty, lastcost = @Value / @Qty
+    WHERE ProductNo = (SELECT TOP 1 P_ID FROM Products WHERE P_Barcode = @Barcode AND CompID = @CompID AND BranchID = @BranchID)
+      AND StoreNo = @StoreNo AND CompID = @CompID AND BranchID = @BranchID;
+END
+GO
+-- Recomputes every product's quantity from its stores (@Type UpdateAllData).
+CREATE PROCEDURE [dbo].[SP_UpdateCurrentQty] @Type nvarchar(50) = NULL, @CompID int = NULL, @BranchID int = NULL
+AS
+BEGIN
+    UPDATE Products SET P_Current_Qnty = ISNULL((SELECT SUM(q.P_Current_Qnty) FROM MultiStoreQuantity q
+        WHERE q.ProductNo = Products.P_ID AND q.CompID = Products.CompID AND q.BranchID = Products.BranchID), 0)
+    WHERE CompID = @CompID AND BranchID = @BranchID;
+END
+GO
+-- Loyalty points of one invoice onto the customer's points card.
+CREATE PROCEDURE [dbo].[SP_PointsCalculation] @PointsCard nvarchar(255) = NULL, @Invoice_No int = NULL
+AS
+BEGIN
+    DECLARE @Points decimal(18,3);
+    SELECT @Points = ISNULL(SUM(s.Qty * ISNULL(p.P_Points, 0)), 0)
+    FROM SlaveInv s INNER JOIN Products p ON p.P_Barcode = s.Item_Barcode AND p.BranchID = s.BranchNo
+    WHERE s.Inv_No = @Invoice_No;
+    IF EXISTS (SELECT 1 FROM PointCard WHERE PointCardNo = @PointsCard)
+        UPDATE PointCard SET TotalOfPoint = ISNULL(TotalOfPoint, 0) + @Points, CountPoint = ISNULL(CountPoint, 0) + 1 WHERE PointCardNo = @PointsCard;
+    ELSE
+        INSERT INTO PointCard (PointCardNo, TotalOfPoint, CountPoint) VALUES (@PointsCard, @Points, 1);
+END
+GO
+-- Sets the paid value of credit invoices from the customers' receipt vouchers.
+CREATE PROCEDURE [dbo].[SP_UpdatePaymentsByCustomers]
+AS
+BEGIN
+    UPDATE Customers SET Cust_Max = ISNULL(Cust_Max, 0) WHERE 1 = 0;
+    UPDATE MasterInvoice SET Payment_Value = ISNULL((SELECT SUM(v.Receipt_Voucher_Val) FROM Receipt_Vouchers v
+        WHERE v.InvoiceID = MasterInvoice.Invoice_No AND v.Receipt_From = MasterInvoice.Customer_No), 0)
+    WHERE payment_type_No = 7;
+END
+GO
+-- Invoices with the same number twice (InvoiceDataAcces.CheckReSequenceInvoices).
+CREATE PROCEDURE [dbo].[SP_ReSequenceInvoice] @Type nvarchar(50) = NULL
+AS
+BEGIN
+    IF @Type = N'CheckDuplicateInvoice'
+        SELECT Invoice_No, point_No, Branch_No, COUNT(*) AS Repeated
+        FROM MasterInvoice GROUP BY Invoice_No, point_No, Branch_No HAVING COUNT(*) > 1;
+END
+GO
+-- Screen search procedures called through sqlH's SqlHelper with (where, order by) texts.
+CREATE PROCEDURE [dbo].[sp_Offers_Items_Search] @MyWhere nvarchar(max) = NULL, @MyOrder nvarchar(max) = NULL
+AS
+BEGIN
+    DECLARE @Sql nvarchar(max);
+    SET @Sql = N'SELECT * FROM Combo_Items ' + ISNULL(@MyWhere, N'') + N' ' + ISNULL(@MyOrder, N'');
+    EXEC (@Sql);
+END
+GO
+CREATE PROCEDURE [dbo].[sp_Offers_Items_Update] @Combo_ID int = NULL, @Combo_Item_ID int = NULL, @Qty float = NULL
+AS
+BEGIN
+    UPDATE Combo_Items SET Qty = @Qty WHERE Combo_ID = @Combo_ID AND Combo_Item_ID = @Combo_Item_ID;
+END
+GO
+CREATE PROCEDURE [dbo].[sp_SubCategories_Search] @MyWhere nvarchar(max) = NULL, @MyOrder nvarchar(max) = NULL
+AS
+BEGIN
+    DECLARE @Sql nvarchar(max);
+    SET @Sql = N'SELECT * FROM SubCategories ' + ISNULL(@MyWhere, N'') + N' ' + ISNULL(@MyOrder, N'');
+    EXEC (@Sql);
+END
+GO
+CREATE PROCEDURE [dbo].[sp_Products_Search] @MyWhere nvarchar(max) = NULL, @MyOrder nvarchar(max) = NULL
+AS
+BEGIN
+    DECLARE @Sql nvarchar(max);
+    SET @Sql = N'SELECT * FROM Products ' + ISNULL(@MyWhere, N'') + N' ' + ISNULL(@MyOrder, N'');
+    EXEC (@Sql);
+END
+GO
+CREATE PROCEDURE [dbo].[sp_Flavors_Search] @MyWhere nvarchar(max) = NULL, @MyOrder nvarchar(max) = NULL
+AS
+BEGIN
+    DECLARE @Sql nvarchar(max);
+    SET @Sql = N'SELECT * FROM Flavors ' + ISNULL(@MyWhere, N'') + N' ' + ISNULL(@MyOrder, N'');
+    EXEC (@Sql);
+END
+GO
+CREATE PROCEDURE [dbo].[sp_MaterialBalanceSettings_Search] @MyWhere nvarchar(max) = NULL, @MyOrder nvarchar(max) = NULL
+AS
+BEGIN
+    DECLARE @Sql nvarchar(max);
+    SET @Sql = N'SELECT * FROM MaterialBalanceSettings ' + ISNULL(@MyWhere, N'') + N' ' + ISNULL(@MyOrder, N'');
+    EXEC (@Sql);
+END
+GO
+CREATE PROCEDURE [dbo].[sp_MaterialBalanceSettings_Delete] @Mywhere nvarchar(max) = NULL
+AS
+BEGIN
+    DECLARE @Sql nvarchar(max);
+    SET @Sql = N'DELETE FROM MaterialBalanceSettings ' + ISNULL(@Mywhere, N'');
+    EXEC (@Sql);
+END
+GO
+CREATE PROCEDURE [dbo].[sp_MaterialBalanceSettings_Insert]
+    @SettingNo int = NULL, @SettingName nvarchar(255) = NULL, @MainGroup int = NULL, @SubGroup int = NULL, @KeyPrfix nvarchar(50) = NULL,
+    @ExportType int = NULL, @FilePath nvarchar(255) = NULL, @Waight float = NULL, @Price float = NULL, @PCharCount nvarchar(50) = NULL
+AS
+BEGIN
+    INSERT INTO MaterialBalanceSettings (SettingNo, SettingName, MainGroup, SubGroup, KeyPrfix, ExportType, FilePath, Waight, Price, PCharCount)
+    VALUES (@SettingNo, @SettingName, @MainGroup, @SubGroup, @KeyPrfix, @ExportType, @FilePath, @Waight, @Price, @PCharCount);
+END
+GO
+CREATE PROCEDURE [dbo].[sp_MaterialBalanceSettings_Update]
+    @SettingNo int = NULL, @SettingName nvarchar(255) = NULL, @MainGroup int = NULL, @SubGroup int = NULL, @KeyPrfix nvarchar(50) = NULL,
+    @ExportType int = NULL, @FilePath nvarchar(255) = NULL, @Waight float = NULL, @Price float = NULL, @PCharCount nvarchar(50) = NULL
+AS
+BEGIN
+    UPDATE MaterialBalanceSettings SET SettingName = @SettingName, MainGroup = @MainGroup, SubGroup = @SubGroup, KeyPrfix = @KeyPrfix,
+        ExportType = @ExportType, FilePath = @FilePath, Waight = @Waight, Price = @Price, PCharCount = @PCharCount
+    WHERE SettingNo = @SettingNo;
+END
+GO
+CREATE PROCEDURE [dbo].[sp_IncomingVouchers_Master_Search] @MyWhere nvarchar(max) = NULL, @MyOrder nvarchar(max) = NULL
+AS
+BEGIN
+    DECLARE @Sql nvarchar(max);
+    SET @Sql = N'SELECT * FROM IncomingVoucher_Master ' + ISNULL(@MyWhere, N'') + N' ' + ISNULL(@MyOrder, N'');
+    EXEC (@Sql);
+END
+GO
+CREATE PROCEDURE [dbo].[sp_IncomingVouchers_Master_Delete] @Mywhere nvarchar(max) = NULL
+AS
+BEGIN
+    DECLARE @Sql nvarchar(max);
+    SET @Sql = N'DELETE FROM IncomingVoucher_Master ' + ISNULL(@Mywhere, N'');
+    EXEC (@Sql);
+END
+GO
+CREATE PROCEDURE [dbo].[sp_IncomingVouchers_Master_Insert]
+    @IncomVouch_M_ID int = NULL, @IncomVouch_M_Srl int = NULL, @Store_No int = NULL, @Notes nvarchar(255) = NULL, @IncomVouch_InDate datetime = NULL,
+    @RequestDate datetime = NULL, @CusvenNo int = NULL, @IncomVouch_Cusven int = NULL
+AS
+BEGIN
+    INSERT INTO IncomingVoucher_Master (IncomVouch_M_ID, IncomVouch_M_Srl, Store_No, Notes, IncomVouch_InDate, RequestDate, CusvenNo, IncomVouch_Cusven)
+    VALUES (@IncomVouch_M_ID, @IncomVouch_M_Srl, @Store_No, @Notes, @IncomVouch_InDate, @RequestDate, @CusvenNo, @IncomVouch_Cusven);
+END
+GO
+CREATE PROCEDURE [dbo].[sp_IncomingVouchers_Master_Update]
+    @IncomVouch_M_ID int = NULL, @IncomVouch_M_Srl int = NULL, @Store_No int = NULL, @Notes nvarchar(255) = NULL, @IncomVouch_InDate datetime = NULL,
+    @RequestDate datetime = NULL, @CusvenNo int = NULL, @IncomVouch_Cusven int = NULL
+AS
+BEGIN
+    UPDATE IncomingVoucher_Master SET IncomVouch_M_Srl = @IncomVouch_M_Srl, Store_No = @Store_No, Notes = @Notes, IncomVouch_InDate = @IncomVouch_InDate,
+        RequestDate = @RequestDate, CusvenNo = @CusvenNo, IncomVouch_Cusven = @IncomVouch_Cusven
+    WHERE IncomVouch_M_ID = @IncomVouch_M_ID;
+END
+GO
+-- Branch copies (BranchsData): master data and accounts from one branch to another, only rows
+-- the target branch does not hold yet. Result: Success (1/0) and Msg.
+CREATE PROCEDURE [dbo].[CopyBranch_AllMastersAnd2Users_Safe] @CompID int = NULL, @FromBranch int = NULL, @ToBranch int = NULL
+AS
+BEGIN
+    IF @FromBranch = @ToBranch OR NOT EXISTS (SELECT 1 FROM Branchs WHERE BranchNo = @ToBranch AND CompID = @CompID)
+    BEGIN
+        SELECT 0 AS Success, N'The target branch is the source or does not exist' AS Msg;
+        RETURN;
+    END
+    INSERT INTO MainCategories (Cat_ID, Cat_ADesc, Cat_EDesc, BranchID, CompID)
+    SELECT Cat_ID, Cat_ADesc, Cat_EDesc, @ToBranch, CompID FROM MainCategories x
+    WHERE x.CompID = @CompID AND x.BranchID = @FromBranch AND NOT EXISTS (SELECT 1 FROM MainCategories y WHERE y.Cat_ID = x.Cat_ID AND y.CompID = @CompID AND y.BranchID = @ToBranch);
+    INSERT INTO SubCategories (Sub_Cat_ID, Sub_Cat_ADesc, Sub_Cat_EDesc, Cat_No, MainCategory_ID, IsVisible, IsCombo, Sub_Cat_Printer, Secondary_Printer, IsVisibleInPurchases, Sub_Cat_Image, CompID, BranchID)
+    SELECT Sub_Cat_ID, Sub_Cat_ADesc, Sub_Cat_EDesc, Cat_No, MainCategory_ID, IsVisible, IsCombo, Sub_Cat_Printer, Secondary_Printer, IsVisibleInPurchases, Sub_Cat_Image, CompID, @ToBranch FROM SubCategories x
+    WHERE x.CompID = @CompID AND x.BranchID = @FromBranch AND NOT EXISTS (SELECT 1 FROM SubCategories y WHERE y.Sub_Cat_ID = x.Sub_Cat_ID AND y.CompID = @CompID AND y.BranchID = @ToBranch);
+    INSERT INTO Products (P_ID, P_SubCat_No, P_Barcode, p_SrlNo, P_ADesc, P_Unit_No, P_Cat_No, P_Store_No, P_Tax, P_Price1, P_Price2, P_Price3, P_Services, P_Discount,
+        P_Current_Qnty, P_Min_Qnty, P_Max_Qnty, P_Notes, P_Start_Qty, P_Cost, P_Points, P_Image, P_EDesc, P_IsActive, P_IsVisible, P_ImagePath, Product_Quantity, IsScale,
+        UpperDiscount, firstCost, lastcost, LowerCost, HeightCost, DisplayScreenImage, SupplierNo, ValidPeriod, QtyLessThanZero, ManufacturingQty, Deducted_expense,
+        DateValidPeriod, EBT, RequestID, BranchID, CompID)
+    SELECT P_ID, P_SubCat_No, P_Barcode, p_SrlNo, P_ADesc, P_Unit_No, P_Cat_No, P_Store_No, P_Tax, P_Price1, P_Price2, P_Price3, P_Services, P_Discount,
+        0, P_Min_Qnty, P_Max_Qnty, P_Notes, 0, P_Cost, P_Points, P_Image, P_EDesc, P_IsActive, P_IsVisible, P_ImagePath, Product_Quantity, IsScale,
+        UpperDiscount, firstCost, lastcost, LowerCost, HeightCost, DisplayScreenImage, SupplierNo, ValidPeriod, QtyLessThanZero, ManufacturingQty, Deducted_expense,
+        DateValidPeriod, EBT, RequestID, @ToBranch, CompID FROM Products x
+    WHERE x.CompID = @CompID AND x.BranchID = @FromBranch AND NOT EXISTS (SELECT 1 FROM Products y WHERE y.P_ID = x.P_ID AND y.CompID = @CompID AND y.BranchID = @ToBranch);
+    INSERT INTO Customers (Cust_ID, Cust_Name, Cust_Phone, Cust_Address, Cust_Grp_No, Cust_Status_No, Discount, PriceType, TaxType, Register_Date, CompID, BranchID)
+    SELECT Cust_ID, Cust_Name, Cust_Phone, Cust_Address, Cust_Grp_No, Cust_Status_No, Discount, PriceType, TaxType, Register_Date, CompID, @ToBranch FROM Customers x
+    WHERE x.CompID = @CompID AND x.BranchID = @FromBranch AND NOT EXISTS (SELECT 1 FROM Customers y WHERE y.Cust_ID = x.Cust_ID AND y.CompID = @CompID AND y.BranchID = @ToBranch);
+    INSERT INTO Users (Users_ID, User_Login_Name, User_Full_Name, User_Pw, User_Group_No, User_Status, Language_ID, Phone_No, CompID, BranchID)
+    SELECT TOP 2 Users_ID, User_Login_Name, User_Full_Name, User_Pw, User_Group_No, User_Status, Language_ID, Phone_No, CompID, @ToBranch FROM Users x
+    WHERE x.CompID = @CompID AND x.BranchID = @FromBranch AND NOT EXISTS (SELECT 1 FROM Users y WHERE y.Users_ID = x.Users_ID AND y.CompID = @CompID AND y.BranchID = @ToBranch)
+    ORDER BY x.Users_ID;
+    INSERT INTO UserPremissions (User_ID, CompID, BranchID, AllowOpenCash, AllowPremissionsEdit, AllowPremissionDelete, AllowPremissionAdd, OperSalesReport, GetBackup)
+    SELECT u.Users_ID, u.CompID, @ToBranch, 1, 1, 1, 1, 1, 1 FROM Users u
+    WHERE u.CompID = @CompID AND u.BranchID = @ToBranch AND NOT EXISTS (SELECT 1 FROM UserPremissions p WHERE p.User_ID = u.Users_ID AND p.CompID = @CompID AND p.BranchID = @ToBranch);
+    SELECT 1 AS Success, N'Copied' AS Msg;
+END
+GO
+CREATE PROCEDURE [dbo].[CopyBranch_Accounting_Safe] @CompanyID int = NULL, @FromBranch int = NULL, @ToBranch int = NULL
+AS
+BEGIN
+    IF @FromBranch = @ToBranch
+    BEGIN
+        SELECT N'The target branch is the source' AS Msg;
+        RETURN;
+    END
+    INSERT INTO Acc_AccountDetail (AccountDetailID, AccountDetailNameAr, AccountDetailNameEn, AccountChartID, AccountTypeID, CurrencyID, CompanyID, BranchID)
+    SELECT AccountDetailID, AccountDetailNameAr, AccountDetailNameEn, AccountChartID, AccountTypeID, CurrencyID, CompanyID, @ToBranch FROM Acc_AccountDetail x
+    WHERE x.CompanyID = @CompanyID AND x.BranchID = @FromBranch
+      AND NOT EXISTS (SELECT 1 FROM Acc_AccountDetail y WHERE y.AccountDetailID = x.AccountDetailID AND y.CompanyID = @CompanyID AND y.BranchID = @ToBranch);
+    INSERT INTO Acc_Gen_SettingAccount (ID, accountNo, TypeAccount, CompanyID, BranchID)
+    SELECT ID, accountNo, TypeAccount, CompanyID, @ToBranch FROM Acc_Gen_SettingAccount x
+    WHERE x.CompanyID = @CompanyID AND x.BranchID = @FromBranch
+      AND NOT EXISTS (SELECT 1 FROM Acc_Gen_SettingAccount y WHERE y.TypeAccount = x.TypeAccount AND y.CompanyID = @CompanyID AND y.BranchID = @ToBranch);
+    INSERT INTO Acc_Gen_SettingVoucher (ID, VoucherNo, TypeVoucher, CompanyID, BranchID)
+    SELECT ID, VoucherNo, TypeVoucher, CompanyID, @ToBranch FROM Acc_Gen_SettingVoucher x
+    WHERE x.CompanyID = @CompanyID AND x.BranchID = @FromBranch
+      AND NOT EXISTS (SELECT 1 FROM Acc_Gen_SettingVoucher y WHERE y.TypeVoucher = x.TypeVoucher AND y.CompanyID = @CompanyID AND y.BranchID = @ToBranch);
+    SELECT N'Copied' AS Msg;
+END
+GO
+CREATE PROCEDURE [dbo].[CopyBranch_AllMastersAndAccounts] @CompanyID int = NULL, @FromBranch int = NULL, @ToBranch int = NULL
+AS
+BEGIN
+    EXEC CopyBranch_AllMastersAnd2Users_Safe @CompanyID, @FromBranch, @ToBranch;
+    EXEC CopyBranch_Accounting_Safe @CompanyID, @FromBranch, @ToBranch;
+END
+GO
+-- Removes a branch's master data, but only when the branch has no sales yet.
+CREATE PROCEDURE [dbo].[DeleteBranchData_Safe] @CompID int = NULL, @BranchID int = NULL
+AS
+BEGIN
+    IF EXISTS (SELECT 1 FROM MasterInvoice WHERE Branch_No = @BranchID AND Company_No = @CompID)
+        RETURN 0;
+    DELETE FROM Products WHERE CompID = @CompID AND BranchID = @BranchID;
+    DELETE FROM SubCategories WHERE CompID = @CompID AND BranchID = @BranchID;
+    DELETE FROM MainCategories WHERE CompID = @CompID AND BranchID = @BranchID;
+    DELETE FROM Customers WHERE CompID = @CompID AND BranchID = @BranchID;
+    DELETE FROM UserPremissions WHERE CompID = @CompID AND BranchID = @BranchID;
+    DELETE FROM Users WHERE CompID = @CompID AND BranchID = @BranchID;
+    RETURN 1;
+END
+GO
+-- Moves the general manager's user to another branch unless that branch already has the id.
+CREATE PROCEDURE [dbo].[MoveGM_Branch_UpdateOnly_Safe] @CompID int = NULL, @GMUserID int = NULL, @ToBranch int = NULL
+AS
+BEGIN
+    IF EXISTS (SELECT 1 FROM Users WHERE Users_ID = @GMUserID AND CompID = @CompID AND BranchID = @ToBranch)
+        RETURN 0;
+    UPDATE UserPremissions SET BranchID = @ToBranch WHERE User_ID = @GMUserID AND CompID = @CompID;
+    UPDATE Users SET BranchID = @ToBranch WHERE Users_ID = @GMUserID AND CompID = @CompID;
+    RETURN 1;
+END
+GO
+-- Head-office procedures (run on the server database of CSS.txt; RestDataAcces, PointOfSalesData).
+CREATE PROCEDURE [dbo].[Add_Cust_Info]
+    @Outlet_ID nvarchar(255) = NULL, @branch_id nvarchar(255) = NULL, @trans_date datetime = NULL, @receipt_number int = NULL,
+    @Tax_Date datetime = NULL, @Start_WorkDate datetime = NULL, @ExpirationMaintenanceDate datetime = NULL, @Comp_Address nvarchar(255) = NULL,
+    @Comp_Phone nvarchar(255) = NULL, @Comp_Email nvarchar(255) = NULL, @Comp_UnderTax bit = NULL, @StartDateCode nvarchar(255) = NULL,
+    @LastWorktDateCode nvarchar(255) = NULL, @ActivationCode nvarchar(255) = NULL, @RemittanceCode nvarchar(255) = NULL, @cnt int = NULL,
+    @Comp_AName nvarchar(255) = NULL, @Comp_EName nvarchar(255) = NULL, @Tax_Number nvarchar(255) = NULL, @ClientVersion nvarchar(50) = NULL
+AS
+BEGIN
+    IF NOT EXISTS (SELECT 1 FROM CustomerInfo WHERE Outlet_ID = @Outlet_ID AND branch_id = @branch_id)
+        INSERT INTO CustomerInfo (ID, Outlet_ID, branch_id) SELECT ISNULL(MAX(ID), 0) + 1, @Outlet_ID, @branch_id FROM CustomerInfo;
+    UPDATE CustomerInfo SET trans_date = @trans_date, receipt_number = @receipt_number, Tax_Date = @Tax_Date, Start_WorkDate = @Start_WorkDate,
+        ExpirationMaintenanceDate = @ExpirationMaintenanceDate, Comp_Address = @Comp_Address, Comp_Phone = @Comp_Phone, Comp_Email = @Comp_Email,
+        Comp_UnderTax = @Comp_UnderTax, StartDateCode = @StartDateCode, LastWorktDateCode = @LastWorktDateCode, ActivationCode = @ActivationCode,
+        RemittanceCode = @RemittanceCode, cnt = @cnt, Comp_AName = @Comp_AName, Comp_EName = @Comp_EName, Tax_Number = @Tax_Number, ClientVersion = @ClientVersion
+    WHERE Outlet_ID = @Outlet_ID AND branch_id = @branch_id;
+END
+GO
+CREATE PROCEDURE [dbo].[Add_Point_Info]
+    @Outlet_ID nvarchar(255) = NULL, @branch_id nvarchar(255) = NULL, @Point_ID nvarchar(255) = NULL, @Point_AName nvarchar(255) = NULL,
+    @Point_EName nvarchar(255) = NULL, @BranchNo int = NULL, @ComputerName nvarchar(255) = NULL, @InstanceName nvarchar(255) = NULL,
+    @DataBaseName nvarchar(255) = NULL, @Password nvarchar(255) = NULL, @AnyDesk_Address nvarchar(255) = NULL, @TeamViewer_Address nvarchar(255) = NULL,
+    @Other_Address nvarchar(255) = NULL, @Type int = NULL
+AS
+BEGIN
+    IF NOT EXISTS (SELECT 1 FROM Points_Informations WHERE Outlet_ID = @Outlet_ID AND branch_id = @branch_id AND Point_ID = @Point_ID)
+        INSERT INTO Points_Informations (Outlet_ID, branch_id, Point_ID) VALUES (@Outlet_ID, @branch_id, @Point_ID);
+    UPDATE Points_Informations SET Point_AName = @Point_AName, Point_EName = @Point_EName, BranchNo = @BranchNo, ComputerName = @ComputerName,
+        InstanceName = @InstanceName, DataBaseName = @DataBaseName, Password = @Password, AnyDesk_Address = @AnyDesk_Address,
+        TeamViewer_Address = @TeamViewer_Address, Other_Address = @Other_Address
+    WHERE Outlet_ID = @Outlet_ID AND branch_id = @branch_id AND Point_ID = @Point_ID;
+END
+GO
+-- @Opr 1 adds, 2 changes, 3 deletes (Frm_AddCustService, Frm_MaintenaceCost2).
+CREATE PROCEDURE [dbo].[Add_Update_CustomerService]
+    @Outlet_ID nvarchar(255) = NULL, @branch_id nvarchar(255) = NULL, @ServiceDate datetime = NULL, @Notes nvarchar(max) = NULL, @Opr int = NULL,
+    @Id int = NULL, @WithMaintance bit = NULL, @Duration decimal(18,3) = NULL, @MaintanceState bigint = NULL, @MaintanceCost decimal(18,3) = NULL,
+    @AnnulMaintence decimal(18,3) = NULL, @MaintStartDate datetime = NULL, @MaitanceEndDate datetime = NULL
+AS
+BEGIN
+    IF @Opr = 1
+        INSERT INTO CustomerService (Id, OutLetId, BranchId, ServiceDate, Notes, WithMaintance, Duration, MaintanceState, MaintanceCost, AnnulMaintence, MaintStartDate, MaitanceEndDate)
+        SELECT ISNULL(MAX(Id), 0) + 1, @Outlet_ID, @branch_id, @ServiceDate, @Notes, @WithMaintance, @Duration, @MaintanceState, @MaintanceCost, @AnnulMaintence, @MaintStartDate, @MaitanceEndDate
+        FROM CustomerService;
+    ELSE IF @Opr = 2
+        UPDATE CustomerService SET ServiceDate = @ServiceDate, Notes = @Notes, WithMaintance = @WithMaintance, Duration = @Duration, MaintanceState = @MaintanceState,
+            MaintanceCost = @MaintanceCost, AnnulMaintence = @AnnulMaintence, MaintStartDate = @MaintStartDate, MaitanceEndDate = @MaitanceEndDate
+        WHERE Id = @Id AND OutLetId = @Outlet_ID AND BranchId = @branch_id;
+    ELSE IF @Opr = 3
+        DELETE FROM CustomerService WHERE Id = @Id AND OutLetId = @Outlet_ID AND BranchId = @branch_id;
+END
+GO
+CREATE PROCEDURE [dbo].[Add_Update_CustomerCost]
+    @Opr int = NULL, @Outlet_ID nvarchar(255) = NULL, @branch_id nvarchar(255) = NULL, @RecievedAmount decimal(18,3) = NULL,
+    @DateRecievedAmount datetime = NULL, @Notes nvarchar(max) = NULL, @ID int = NULL
+AS
+BEGIN
+    IF @Opr = 1
+        INSERT INTO MaintenceCost (ID, OutLetId, BranchId, RecievedAmount, DateRecievedAmount, Notes)
+        SELECT ISNULL(MAX(ID), 0) + 1, @Outlet_ID, @branch_id, @RecievedAmount, @DateRecievedAmount, @Notes FROM MaintenceCost;
+    ELSE IF @Opr = 2
+        UPDATE MaintenceCost SET RecievedAmount = @RecievedAmount, DateRecievedAmount = @DateRecievedAmount, Notes = @Notes
+        WHERE ID = @ID AND OutLetId = @Outlet_ID AND BranchId = @branch_id;
+    ELSE IF @Opr = 3
+        DELETE FROM MaintenceCost WHERE ID = @ID AND OutLetId = @Outlet_ID AND BranchId = @branch_id;
 END
 GO
