@@ -9,3 +9,7 @@ mkdir -p $run
 dotnet build stubs/WebApi/WebApi.csproj -o $run/WebApi -v q -nologo >$run/build-WebApi.log
 nohup dotnet $run/WebApi/WebApi.dll >$run/WebApi.log 2>&1 & echo $! >$run/WebApi.pid
 for i in $(seq 50); do (exec 3<>/dev/tcp/127.0.0.1/5080) 2>/dev/null && break; sleep 0.2; done
+# The SQL Server stand-in (stubs/SqlServer) on 127.0.0.1:${SQLSTANDIN_PORT:-1433}, databases in $run/sqldata.
+dotnet build stubs/SqlServer/SqlServer.csproj -o $run/SqlServer -v q -nologo >$run/build-SqlServer.log
+nohup dotnet $run/SqlServer/SqlServer.dll ${SQLSTANDIN_PORT:-1433} $run/sqldata >$run/SqlServer.log 2>&1 & echo $! >$run/SqlServer.pid
+for i in $(seq 50); do (exec 3<>/dev/tcp/127.0.0.1/${SQLSTANDIN_PORT:-1433}) 2>/dev/null && break; sleep 0.2; done

@@ -591,7 +591,7 @@ Public Class BranchsData
     Public Shared Function CreateDB(ByVal ServerName As String, ByVal ServerPWD As String, ByVal DBName As String) As Integer
         ' Connects to master, because the new database does not exist yet and cannot be the
         ' initial catalog.
-        Dim ConnString As String = "Data Source=" + ServerName + ";User Id=sa;Password=" + ServerPWD + ";Asynchronous Processing=true;Connect Timeout=45;Initial Catalog=master;"
+        Dim ConnString As String = "Data Source=" + ServerName + ";User Id=sa;Password=" + ServerPWD + ";Connect Timeout=45;Initial Catalog=master;"
 
         Dim OidDbID As Integer = 1
         Dim dbnamestr As String
@@ -627,7 +627,7 @@ Public Class BranchsData
     End Function
     Public Shared Function ExecuteQuery(ByVal ServerName As String, ByVal ServerPWD As String, ByVal DBName As String, ByVal filePath As String) As Boolean
         ' The initial catalog is the target database, so every batch in the script runs inside it.
-        Dim connectionString As String = "Data Source=" + ServerName + ";User Id=sa;Password=" + ServerPWD + ";Asynchronous Processing=true;Connect Timeout=45;Initial Catalog=" + DBName + ";"
+        Dim connectionString As String = "Data Source=" + ServerName + ";User Id=sa;Password=" + ServerPWD + ";Connect Timeout=45;Initial Catalog=" + DBName + ";"
         Dim success As Boolean = True ' Flag to indicate overall success
 
         Try
@@ -708,7 +708,7 @@ Public Class BranchsData
     Public Shared Function UpdateBranchsIP(ByVal IPServer As String, ByVal DbNameServer As String, ByVal NewPublicIP As String, ByVal CompID As Integer, ByVal LocalBranchID As Integer, ByVal PwdServer As String) As Boolean
         IPServer = "devserver.example\sqlexpress"
         ' Update establishment IP at server
-        Dim ServerObject As New SqlConnection("data Source=" + IPServer + ";User Id=sa;Password=" + PwdServer + " ;Asynchronous Processing=True;Connect Timeout=45;Initial Catalog=" + DbNameServer + ";")
+        Dim ServerObject As New SqlConnection("data Source=" + IPServer + ";User Id=sa;Password=" + PwdServer + " ;Connect Timeout=45;Initial Catalog=" + DbNameServer + ";")
         Dim ServerCommand As New SqlCommand
 
         ServerCommand.Connection = ServerObject
@@ -727,7 +727,7 @@ Public Class BranchsData
 
             ' Register the branch as a linked server
             Try
-                Using rSrver As New SqlConnection("data Source=" + IPServer + ";User Id=sa;Password=" + PwdServer + " ;Asynchronous Processing=True;Connect Timeout=45;Initial Catalog=" + DbNameServer + ";")
+                Using rSrver As New SqlConnection("data Source=" + IPServer + ";User Id=sa;Password=" + PwdServer + " ;Connect Timeout=45;Initial Catalog=" + DbNameServer + ";")
                     rSrver.Open()
                     ' Registers NewPublicIP as a linked server that logs in as sa with PwdServer.
                     ' The two procedures run as one batch on a new connection.
