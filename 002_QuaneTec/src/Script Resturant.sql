@@ -5222,3 +5222,107 @@ BEGIN
         DELETE FROM MaintenceCost WHERE ID = @ID AND OutLetId = @Outlet_ID AND BranchId = @branch_id;
 END
 GO
+-- Tables and columns that 006's Hold_Table_DataAcces, SecurityData, CustomerData.2 and
+-- ProductData.11 read and write (held orders, purchase holds, table settings, licence history,
+-- customer tree, excluded items).
+ALTER TABLE [dbo].[Hold_Table] ADD [VisitorNo] int NULL DEFAULT 0;
+GO
+ALTER TABLE [dbo].[Hold_Table] ADD [CompletedInScreen] bit NULL DEFAULT 0;
+GO
+CREATE TABLE [dbo].[HoldTableInfo] (
+    [TableNo] int NULL DEFAULT 0,
+    [TableName] nvarchar(255) NULL,
+    [ChairNo] int NULL DEFAULT 0,
+    [ImagePath] nvarchar(255) NULL
+);
+GO
+CREATE TABLE [dbo].[PurchaseHoldTable] (
+    [Hold_Number] int NULL DEFAULT 0,
+    [Hold_Status] int NULL DEFAULT 0,
+    [HoldTime] datetime NULL,
+    [BranchNo] int NULL DEFAULT 0,
+    [MasterTransNo] int NULL DEFAULT 0,
+    [MasterTax] float NULL DEFAULT 0,
+    [MasterwithTax] bit NULL DEFAULT 0,
+    [MasterSuplierNo] int NULL DEFAULT 0,
+    [MasterStoreNo] int NULL DEFAULT 0,
+    [MasterInvoiceNo] nvarchar(255) NULL,
+    [MasterPay] int NULL DEFAULT 0,
+    [MasterDate] datetime NULL,
+    [MasterTransType] int NULL DEFAULT 0,
+    [MasterBranchNo] int NULL DEFAULT 0,
+    [MasterNote] nvarchar(max) NULL,
+    [MasterDayCount] int NULL DEFAULT 0
+);
+GO
+ALTER TABLE [dbo].[PurchaseSlaveTable] ADD [Table_No] int NULL DEFAULT 0;
+GO
+ALTER TABLE [dbo].[PurchaseSlaveTable] ADD [SalePrice] float NULL DEFAULT 0;
+GO
+ALTER TABLE [dbo].[PurchaseSlaveTable] ADD [ItemName] nvarchar(255) NULL;
+GO
+ALTER TABLE [dbo].[PurchaseSlaveTable] ADD [G_ID] int NULL DEFAULT 0;
+GO
+ALTER TABLE [dbo].[PurchaseSlaveTable] ADD [Unit_No] int NULL DEFAULT 0;
+GO
+ALTER TABLE [dbo].[PurchaseSlaveTable] ADD [Qty] float NULL DEFAULT 0;
+GO
+ALTER TABLE [dbo].[PurchaseSlaveTable] ADD [Services] float NULL DEFAULT 0;
+GO
+ALTER TABLE [dbo].[PurchaseSlaveTable] ADD [P_Cost] float NULL DEFAULT 0;
+GO
+ALTER TABLE [dbo].[PurchaseSlaveTable] ADD [Discount] float NULL DEFAULT 0;
+GO
+ALTER TABLE [dbo].[PurchaseSlaveTable] ADD [Tax] float NULL DEFAULT 0;
+GO
+ALTER TABLE [dbo].[PurchaseSlaveTable] ADD [isTax] bit NULL DEFAULT 0;
+GO
+ALTER TABLE [dbo].[PurchaseSlaveTable] ADD [Price_Type] int NULL DEFAULT 0;
+GO
+ALTER TABLE [dbo].[PurchaseSlaveTable] ADD [P_ID] int NULL DEFAULT 0;
+GO
+ALTER TABLE [dbo].[PurchaseSlaveTable] ADD [NumberOfPrint] int NULL DEFAULT 0;
+GO
+ALTER TABLE [dbo].[PurchaseSlaveTable] ADD [OldHoldNumber] int NULL DEFAULT 0;
+GO
+ALTER TABLE [dbo].[PurchaseSlaveTable] ADD [QtyInHold] float NULL DEFAULT 0;
+GO
+ALTER TABLE [dbo].[PurchaseSlaveTable] ADD [IndexRow] int NULL DEFAULT 0;
+GO
+ALTER TABLE [dbo].[PurchaseSlaveTable] ADD [isFamilyCombo] bit NULL DEFAULT 0;
+GO
+ALTER TABLE [dbo].[PurchaseSlaveTable] ADD [ExpairyDate] datetime NULL;
+GO
+ALTER TABLE [dbo].[PurchaseSlaveTable] ADD [Bouns] float NULL DEFAULT 0;
+GO
+ALTER TABLE [dbo].[PurchaseSlaveTable] ADD [IsReplP1P2] bit NULL DEFAULT 0;
+GO
+ALTER TABLE [dbo].[AuthorityToUseTheProgram] ADD [HDNo] nvarchar(255) NULL;
+GO
+CREATE TABLE [dbo].[RemittanceCodeHistory] (
+    [RemittanceCode] nvarchar(255) NULL,
+    [Point_Number] int NULL DEFAULT 0,
+    [UsedDate] datetime NULL
+);
+GO
+ALTER TABLE [dbo].[Customers_Tree] ADD [ID] int NULL DEFAULT 0;
+GO
+ALTER TABLE [dbo].[Customers_Tree] ADD [Sub_ID] int NULL DEFAULT 0;
+GO
+ALTER TABLE [dbo].[Customers_Tree] ADD [Level_ID] int NULL DEFAULT 0;
+GO
+ALTER TABLE [dbo].[Customers_Tree] ADD [Main_ID] int NULL DEFAULT 0;
+GO
+ALTER TABLE [dbo].[Customers_Tree] ADD [Tree_ID] int NULL DEFAULT 0;
+GO
+ALTER TABLE [dbo].[CustTree_Settinge] ADD [Level] int NULL DEFAULT 0;
+GO
+ALTER TABLE [dbo].[CustTree_Settinge] ADD [Main_ID] int NULL DEFAULT 0;
+GO
+ALTER TABLE [dbo].[CustTree_Settinge] ADD [NodeID] nvarchar(255) NULL;
+GO
+CREATE TABLE [dbo].[ProdactAnti] (
+    [P_Barcode] nvarchar(50) NULL,
+    [BarcodAnti] nvarchar(50) NULL
+);
+GO

@@ -37,7 +37,7 @@ Partial Public Class SalesReportMakerDataAcces
 
     ''' <summary>The returned lines of the returns made against this invoice.</summary>
     Public Shared Function PrintReturndIvoice(ByVal Inv_No As Object) As DataTable
-        Return Fill("SELECT M.Master_No, M.Return_Date, M.Return_Time, S.* FROM MasterReturnsProduct AS M INNER JOIN SlaveReturnsProduct AS S ON S.Master_No = M.Master_No " &
+        Return Fill("SELECT M.Master_No, M.Return_Date, M.Return_Time, S.* FROM MasterReturnsProduct AS M INNER JOIN SlaveReturnsProduct AS S ON S.Slave_No = M.Master_No " &
                     "WHERE M.ReferanceInvoiceNo = @Inv_No ORDER BY M.Master_No", "@Inv_No", Inv_No)
     End Function
 

@@ -18,9 +18,14 @@ Public Class SecurityData
         End Get
     End Property
 
-    ''' <summary>The licence row of this point.</summary>
+    ''' <summary>The licence row of this point; no row when the point or the row cannot be read, which the check takes as not licensed.</summary>
     Public Shared Function AuthorityToUseTheProgramInformation() As DataTable
-        Return Fill("SELECT Point_Number, StartDateCode, LastWorktDateCode, ActivationCode, RemittanceCode FROM AuthorityToUseTheProgram WHERE Point_Number = @Point", "@Point", Point)
+        Try
+            Return Fill("SELECT Point_Number, StartDateCode, LastWorktDateCode, ActivationCode, RemittanceCode FROM AuthorityToUseTheProgram WHERE Point_Number = @Point", "@Point", Point)
+        Catch ex As Exception
+            Debug.Print(ex.Message)
+            Return New DataTable
+        End Try
     End Function
 
     ''' <summary>The database's date beside the latest sale date, so a PC date set back can be seen.</summary>

@@ -1,0 +1,110 @@
+Imports System.Data.SqlClient
+Imports POSBuissnes
+
+' 004 through its own classes, on a database of its own made by SqlServerFixture (the SQL Server
+' stand-in). The program holds company 1, branch 1 in PrintCrystalReport.r_CompID/r_BranchID.
+<Collection("WorkingFolder")>
+Public Class POSBuissnesTests
+    Implements IClassFixture(Of SqlServerFixture)
+    Private ReadOnly fx As SqlServerFixture
+
+    Public Sub New(fixture As SqlServerFixture)
+        fx = fixture
+        PrintCrystalReport.r_CompID = 1
+        PrintCrystalReport.r_BranchID = 1
+    End Sub
+
+    ' The lines of the sales screen's grid, as Invoice reads them.
+    Private Shared Function Lines(ParamArray items As Object()()) As DataTable
+        Dim t As New DataTable()
+        For Each c In {"Barcode", "ItemName", "G_ID", "Unit_No", "Quantity", "Services", "SalePrice", "P2", "P_Cost", "Discount", "Tax", "P_ID",
+                       "Price_Type", "NumberOfPrint", "OldHoldNumber", "QtyInHold", "isFamilyCombo", "IsReplP1P2", "IndexRow", "OfferQty", "OfferPrice"}
+            t.Columns.Add(c, GetType(Object))
+        Next
+        Dim i = 0
+        For Each it In items
+            i += 1
+            ' barcode, name, quantity, price
+            t.Rows.Add(it(0), it(1), 1, 1, it(2), 0, it(3), 0, 1, 0, 15, i, 1, DBNull.Value, DBNull.Value, DBNull.Value, False, False, i, 0, 0)
+        Next
+        Return t
+    End Function
+
+    Private Sub Exec(sql As String)
+        fx.InFolder(Sub()
+                        Using con As New SqlConnection(POSDataAccess.SharedModule.ConStr(False)), cmd As New SqlCommand(sql, con)
+                            con.Open()
+                            cmd.ExecuteNonQuery()
+                        End Using
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SaleIsSavedAndReadBackThroughInvoice()
+        fx.InFolder(Sub()
+                        Dim inv As New Invoice With {.iCompany_No = 1, .iBranch_No = 1, .iCashier_No = 1}
+                        Dim saved = inv.AddNew_SalveInv(Lines({"1001", "Tea", 2, 5.5}, {"1002", "Cake", 1, 12}), 1, 0, "", 0, 1, "", "", "0", "0", "0", 0, "", 0, 1, 100000, 0, "", "", "",
+                                                        False, "0", False, iPaymenttype:=1, OBranchNo:=1)
+                        Assert.Equal(1, saved)
+                        Dim master = Invoice.GetInvoiceMasterInformationByInvNO(inv.iInv_No, 1, 1)
+                        Assert.Equal(1, master.Rows.Count)
+                        Dim slave = Invoice.GetInvoiceSlaveInformationByInvNO(inv.iInv_No, 1, 1)
+                        Assert.Equal({"1001", "1002"}, slave.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Item_Barcode"))).OrderBy(Function(s) s).ToArray())
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub HeldOrderKeepsItsLinesVisitorsAndTotalUntilClosed()
+        fx.InFolder(Sub()
+                        Dim hold As New Hold_Table With {.hHold_Number = 7, .hHold_Status = False, .hVisitorNo = 3, .UserID = 1}
+                        hold.Update_Status_HoldTable(1, 1, 100000)
+                        Dim inv As New Invoice With {.iTable_No = 7}
+                        inv.AddNew_SlaveTable(Lines({"2001", "Soup", 2, 4}, {"2002", "Bread", 1, 1.5}), "", False, 7, 1, 1)
+
+                        Assert.Equal(2, Hold_Table.Get_SlaveTableByHoldNo(7).Rows.Count)
+                        Assert.Equal(3, Hold_Table.Get_VisitorNo(7))
+                        Dim total = Hold_Table.GetSumOfTablesValues().Select("Table_No = 7")
+                        Assert.Equal(9.5, CDbl(total(0)("SumTotal")), 3)
+
+                        Hold_Table.Update_StatusByHoldNo(7)
+                        Assert.Equal(0, Hold_Table.Get_VisitorNo(7))
+                    End Sub)
+    End Sub
+
+    ' The licence check reads this point's row of AuthorityToUseTheProgram.
+    Private Sub LicenceRow(values As String)
+        Exec("DELETE FROM AuthorityToUseTheProgram; DELETE FROM Points_Informations; INSERT INTO Points_Informations (Point_ID) VALUES (1);" &
+             If(values Is Nothing, "", " INSERT INTO AuthorityToUseTheProgram (Point_Number, StartDateCode, LastWorktDateCode, ActivationCode, RemittanceCode) VALUES (1, " & values & ")"))
+    End Sub
+
+    ' A date in the program's own date-code form (Security.GenerateStartDateCode for another day).
+    Private Shared Function DateCode(d As Date) As String
+        Dim day = (d.Day + 5) * 2, month = (d.Month + 4) * 2
+        Return CStr(d.Year * 2 + month - day) & CStr(month) & CStr(day)
+    End Function
+
+    <Fact>
+    Public Sub WithoutALicenceRowTheProgramIsNotActive()
+        LicenceRow(Nothing)
+        fx.InFolder(Sub()
+                        Assert.Equal(-3000, Security.AuthorityToUseTheProgramInformation())
+                        Assert.False(Security.ActivateOrNot())
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub WithoutAnActivationCodeTheProgramIsNotActive()
+        LicenceRow("'" & DateCode(Date.Today) & "', '" & DateCode(Date.Today) & "', NULL, '12345'")
+        fx.InFolder(Sub() Assert.Equal(-2000, Security.AuthorityToUseTheProgramInformation()))
+    End Sub
+
+    <Fact>
+    Public Sub AClockSetBackBeforTheLastRunStopsTheProgram()
+        LicenceRow("'" & DateCode(Date.Today.AddDays(-10)) & "', '" & DateCode(Date.Today.AddDays(3)) & "', '1', '12345'")
+        fx.InFolder(Sub()
+                        Assert.Equal(-1000, Security.AuthorityToUseTheProgramInformation())
+                        Assert.False(Security.ActivateOrNot())
+                    End Sub)
+    End Sub
+
+End Class
