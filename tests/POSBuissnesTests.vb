@@ -107,4 +107,23 @@ Public Class POSBuissnesTests
                     End Sub)
     End Sub
 
+    <Fact>
+    Public Sub SavedInvoiceIsPrintedToTheSpool()
+        Dim spool = IO.Path.Combine(fx.Folder, "spool")
+        Environment.SetEnvironmentVariable("POS_SPOOL", spool)
+        Exec("IF NOT EXISTS (SELECT 1 FROM Points_Informations WHERE Point_ID = 1) INSERT INTO Points_Informations (Point_ID) VALUES (1); " &
+             "INSERT INTO Company_Informations (Comp_ID, Comp_AName, Comp_EName, Comp_UnderTax) VALUES (1, N'متجر', N'Corner shop', 1); " &
+             "INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_Price1, P_Unit_No, CompID, BranchID) VALUES (3001, N'3001', N'عصير', N'Juice', 2, 1, 1, 1)")
+        fx.InFolder(Sub()
+                        Dim inv As New Invoice With {.iCompany_No = 1, .iBranch_No = 1, .iCashier_No = 1}
+                        Assert.Equal(1, inv.AddNew_SalveInv(Lines({"3001", "Juice", 3, 2}), 1, 0, "", 0, 1, "", "", "0", "0", "0", 0, "", 0, 1, 100000, 0, "", "", "",
+                                                            False, "0", False, iPaymenttype:=1, OBranchNo:=1))
+                        Dim point = CInt(Invoice.GetInvoiceMasterInformationByInvNO(inv.iInv_No, 1, 1).Rows(0)("point_No"))
+                        PrintCrystalReport.PrintDetailsOfInvoiceByInvoiceID(inv.iInv_No, False, "", point, True, 1, 1)
+                    End Sub)
+        Dim printed = IO.Directory.GetFiles(spool)
+        Assert.Single(printed)
+        Assert.Contains("3001", IO.File.ReadAllText(printed(0)))
+    End Sub
+
 End Class
