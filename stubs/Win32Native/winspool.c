@@ -3,8 +3,9 @@
  * Why a native library: the calls are DllImport declarations in the program's own code, so Mono must find
  * a library named "winspool.Drv"; it looks for a file of exactly that name beside the calling assembly, so
  * the simplest thing that works is this C file built with gcc into a file named winspool.Drv (no dllmap
- * config and no change to the code). GetLastError is here too: Mono's own config maps kernel32.dll to
- * its internal symbols, where this library's symbol is found once winspool.Drv is loaded.
+ * config and no change to the code). GetLastError is here too: Mono's own config sends kernel32.dll to
+ * the process's global symbols, where this library's symbol is found, because Mono loads winspool.Drv when
+ * it compiles OpenCashDrawerFunction, before any of its calls runs.
  * Nothing is printed: every WritePrinter appends one line (time, printer, document, data type, bytes in hex)
  * to cashdrawer.log in the spool folder: $POS_SPOOL, else the folder "spool" beside this library. */
 #define _GNU_SOURCE
