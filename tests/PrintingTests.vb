@@ -1,34 +1,56 @@
 Imports System.IO
+Imports System.Data.SqlClient
 Imports POSBuissnes
 
-' One class, so that no two tests change the process-wide spool folder (POS_SPOOL) at once.
-Public Class PrintingTests
-    Private Shared Function NewSpool() As String
+' What 004 prints reaches the spool folder (POS_SPOOL): the Crystal stand-in writes each printed report
+' there, and the spooler stand-in (stubs/Win32Native) logs each cash-drawer kick there. Both classes are
+' in the WorkingFolder collection, so that no two tests change the working folder or POS_SPOOL at once.
+Friend Module Spool
+    Public Function NewSpool() As String
         Dim folder = Path.Combine(Path.GetTempPath(), "pos-spool-" & Guid.NewGuid().ToString("N"))
         Environment.SetEnvironmentVariable("POS_SPOOL", folder)
         Return folder
     End Function
+End Module
 
-    <Fact>
-    Public Sub PurchaseReportPrintsThePurchasesItWasGiven()
-        Dim spool = NewSpool()
-        Dim purchases As New DataTable("Purchases")
-        purchases.Columns.Add("Barcode")
-        purchases.Columns.Add("Qty", GetType(Integer))
-        purchases.Rows.Add("6291041500213", 4)
-        purchases.Rows.Add("6291041500220", 12)
+<Collection("WorkingFolder")>
+Public Class ReportPrintingTests
+    Implements IClassFixture(Of SqlServerFixture)
+    Private ReadOnly fx As SqlServerFixture
 
-        Dim report As CrystalDecisions.CrystalReports.Engine.ReportDocument = PrintCrystalReport.FillTheCrystal_PurchaseRpt(purchases)
-        report.PrintOptions.PrinterName = "A4"
-        report.PrintToPrinter(1, True, 0, 0)
-
-        Dim slip = File.ReadAllText(Directory.GetFiles(spool).Single())
-        Assert.Contains("Report: PurchasesCrystalArabic", slip)
-        Assert.Contains("Printer: A4", slip)
-        Assert.Contains("Table: Purchases (2 rows)", slip)
-        Assert.Contains("6291041500220 | 12", slip)
+    Public Sub New(fixture As SqlServerFixture)
+        fx = fixture
+        PrintCrystalReport.r_CompID = 1
+        PrintCrystalReport.r_BranchID = 1
     End Sub
 
+    <Fact>
+    Public Sub GiftVoucherSlipCarriesTheLastVoucherAndItsExpiry()
+        Dim spool = NewSpool()
+        fx.InFolder(Sub()
+                        Using con As New SqlConnection(POSDataAccess.SharedModule.ConStr(False)), cmd As New SqlCommand("INSERT INTO Company_Informations (Comp_ID, Comp_EName) VALUES (1, @name)", con)
+                            cmd.Parameters.AddWithValue("@name", "Corner Cafe")
+                            con.Open()
+                            cmd.ExecuteNonQuery()
+                        End Using
+                        Dim voucher As New GiftVoucher
+                        voucher.AddNew_GiftVoucher(1, "GV-0001", "Rana", "0790000001", 25, Date.Today, "cashier", "", "", "", 1, "")
+                        voucher.AddNew_GiftVoucher(2, "GV-0002", "Omar", "0790000002", 40, Date.Today, "cashier", "", "", "", 1, "")
+
+                        PrintCrystalReport.PrintGiftVoucher()
+                    End Sub)
+
+        Dim slip = File.ReadAllText(Directory.GetFiles(spool).Single())
+        Assert.Contains("Report: GiftVoucherCRArabic", slip)
+        Assert.Contains("EndDate = " & Date.Today.ToString("yyyy-MM-dd"), slip)
+        Assert.Contains("(1 rows)", slip)
+        Assert.Contains("GV-0002", slip)
+        Assert.DoesNotContain("GV-0001", slip)
+    End Sub
+End Class
+
+<Collection("WorkingFolder")>
+Public Class CashDrawerTests
     <Fact>
     Public Sub CashDrawerKickGoesToTheCashPrinter()
         Dim spool = NewSpool()
