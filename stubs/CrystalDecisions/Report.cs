@@ -202,7 +202,7 @@ namespace CrystalDecisions.CrystalReports.Engine
             text.Append(Render());
             int n = Interlocked.Increment(ref printed);
             string file = Path.Combine(folder, string.Format("{0:yyyyMMdd-HHmmss-fff}-{1}-{2}.txt", DateTime.Now, n, Safe(Name)));
-            File.WriteAllText(file, text.ToString(), Encoding.UTF8);
+            File.WriteAllText(file, text.ToString(), new UTF8Encoding(false));
             return file;
         }
 
