@@ -49,6 +49,7 @@ public class Session
     {
         var c = new SqliteConnection(new SqliteConnectionStringBuilder { DataSource = file, Pooling = false, DefaultTimeout = 30 }.ToString());
         c.Open();
+        SQLitePCL.raw.sqlite3_db_config(c.Handle, 1013, 0, out int _); // SQLITE_DBCONFIG_DQS_DML off: an unknown "name" is an error, not a string
         using (var cmd = c.CreateCommand()) { cmd.CommandText = "PRAGMA journal_mode=WAL; PRAGMA synchronous=NORMAL; PRAGMA busy_timeout=30000; CREATE TABLE IF NOT EXISTS __objects(name TEXT COLLATE NOCASE PRIMARY KEY, type TEXT, definition TEXT);"; cmd.ExecuteNonQuery(); }
         Fn.Register(c, null);
         if (s != null) c.CreateFunction("tsql_udf", (object[] a) => s.CallUdf((string)a[0], a.Skip(1).ToArray()), false);
@@ -79,18 +80,18 @@ public class Session
     }
 
     // ---------- catalog ----------
-    public const string ObjectsSql = "SELECT rowid AS id, name, CASE type WHEN 'view' THEN 'V' ELSE 'U' END AS type FROM main.sqlite_master WHERE type IN ('table','view') UNION ALL SELECT rowid + 1000000, name, type FROM main.__objects UNION ALL SELECT rowid + 2000000, name, 'U' FROM temp.sqlite_master WHERE type = 'table'";
+    public const string ObjectsSql = "SELECT rowid AS id, name COLLATE NOCASE AS name, CASE type WHEN 'view' THEN 'V' ELSE 'U' END AS type FROM main.sqlite_master WHERE type IN ('table','view') UNION ALL SELECT rowid + 1000000, name, type FROM main.__objects UNION ALL SELECT rowid + 2000000, name, 'U' FROM temp.sqlite_master WHERE type = 'table'";
     public bool IsSystem(SchemaObjectName so) => SystemView(so) != null;
     public string SystemView(SchemaObjectName so)
     {
         string sch = so.SchemaIdentifier?.Value?.ToLowerInvariant(), b = so.BaseIdentifier.Value.ToLowerInvariant();
-        string Dbs() => string.Join(" UNION ALL ", Databases().Select((d, i) => $"SELECT {Tr.Lit(d)} AS name, {i + 1} AS database_id, {i + 1} AS dbid, 0 AS state, 'ONLINE' AS state_desc, {Tr.Lit(DbFile(d))} AS filename, 0 AS is_read_only"));
+        string Dbs() => string.Join(" UNION ALL ", Databases().Select((d, i) => $"SELECT {Tr.Lit(d)} COLLATE NOCASE AS name, {i + 1} AS database_id, {i + 1} AS dbid, 0 AS state, 'ONLINE' AS state_desc, {Tr.Lit(DbFile(d))} AS filename, 0 AS is_read_only"));
         if (sch == "information_schema")
             return b switch
             {
-                "tables" => $"SELECT {Tr.Lit(Db)} AS TABLE_CATALOG, 'dbo' AS TABLE_SCHEMA, name AS TABLE_NAME, CASE type WHEN 'view' THEN 'VIEW' ELSE 'BASE TABLE' END AS TABLE_TYPE FROM main.sqlite_master WHERE type IN ('table','view') AND name NOT LIKE 'sqlite%' AND name <> '__objects'",
-                "columns" => $"SELECT {Tr.Lit(Db)} AS TABLE_CATALOG, 'dbo' AS TABLE_SCHEMA, m.name AS TABLE_NAME, p.name AS COLUMN_NAME, p.cid + 1 AS ORDINAL_POSITION, p.dflt_value AS COLUMN_DEFAULT, CASE p.\"notnull\" WHEN 1 THEN 'NO' ELSE 'YES' END AS IS_NULLABLE, lower(CASE WHEN instr(p.type, '(') > 0 THEN substr(p.type, 1, instr(p.type, '(') - 1) ELSE p.type END) AS DATA_TYPE FROM main.sqlite_master m JOIN pragma_table_info(m.name) p WHERE m.type IN ('table','view')",
-                "routines" => $"SELECT {Tr.Lit(Db)} AS ROUTINE_CATALOG, 'dbo' AS ROUTINE_SCHEMA, name AS ROUTINE_NAME, CASE type WHEN 'P' THEN 'PROCEDURE' ELSE 'FUNCTION' END AS ROUTINE_TYPE, definition AS ROUTINE_DEFINITION FROM main.__objects",
+                "tables" => $"SELECT {Tr.Lit(Db)} AS TABLE_CATALOG, 'dbo' AS TABLE_SCHEMA, name COLLATE NOCASE AS TABLE_NAME, CASE type WHEN 'view' THEN 'VIEW' ELSE 'BASE TABLE' END AS TABLE_TYPE FROM main.sqlite_master WHERE type IN ('table','view') AND name NOT LIKE 'sqlite%' AND name <> '__objects'",
+                "columns" => $"SELECT {Tr.Lit(Db)} AS TABLE_CATALOG, 'dbo' AS TABLE_SCHEMA, m.name COLLATE NOCASE AS TABLE_NAME, p.name COLLATE NOCASE AS COLUMN_NAME, p.cid + 1 AS ORDINAL_POSITION, p.dflt_value AS COLUMN_DEFAULT, CASE p.\"notnull\" WHEN 1 THEN 'NO' ELSE 'YES' END AS IS_NULLABLE, lower(CASE WHEN instr(p.type, '(') > 0 THEN substr(p.type, 1, instr(p.type, '(') - 1) ELSE p.type END) AS DATA_TYPE FROM main.sqlite_master m JOIN pragma_table_info(m.name) p WHERE m.type IN ('table','view')",
+                "routines" => $"SELECT {Tr.Lit(Db)} AS ROUTINE_CATALOG, 'dbo' AS ROUTINE_SCHEMA, name COLLATE NOCASE AS ROUTINE_NAME, CASE type WHEN 'P' THEN 'PROCEDURE' ELSE 'FUNCTION' END AS ROUTINE_TYPE, definition AS ROUTINE_DEFINITION FROM main.__objects",
                 "views" => $"SELECT {Tr.Lit(Db)} AS TABLE_CATALOG, 'dbo' AS TABLE_SCHEMA, name AS TABLE_NAME FROM main.sqlite_master WHERE type = 'view'",
                 _ => null
             };
@@ -100,7 +101,7 @@ public class Session
                 "objects" or "sysobjects" or "tables" or "views" or "procedures" or "all_objects" when sch == "sys" || b == "sysobjects" =>
                     $"SELECT id AS object_id, id, name, type, type AS xtype, 1 AS schema_id, 0 AS parent_object_id, CASE type WHEN 'U' THEN 'USER_TABLE' WHEN 'V' THEN 'VIEW' WHEN 'P' THEN 'SQL_STORED_PROCEDURE' ELSE 'SQL_FUNCTION' END AS type_desc FROM ({ObjectsSql})"
                     + (b == "tables" ? " WHERE type = 'U'" : b == "views" ? " WHERE type = 'V'" : b == "procedures" ? " WHERE type = 'P'" : ""),
-                "columns" or "syscolumns" when sch == "sys" || b == "syscolumns" => $"SELECT o.id AS object_id, o.id, p.name, p.cid + 1 AS column_id FROM ({ObjectsSql}) o JOIN pragma_table_info(o.name) p",
+                "columns" or "syscolumns" when sch == "sys" || b == "syscolumns" => $"SELECT o.id AS object_id, o.id, p.name COLLATE NOCASE AS name, p.cid + 1 AS column_id FROM ({ObjectsSql}) o JOIN pragma_table_info(o.name) p",
                 "databases" or "sysdatabases" when sch == "sys" || b == "sysdatabases" => Dbs(),
                 "sysprocesses" => string.Join(" UNION ALL ", All.Values.Select(s => $"SELECT {s.Spid} AS spid, {DbId(s.Db)} AS dbid, 'sa' AS loginame, 'sleeping' AS status, '' AS program_name, '' AS hostname")),
                 "sysservers" or "servers" when sch == "sys" || b == "sysservers" => $"SELECT 0 AS srvid, 0 AS server_id, {Tr.Lit(Environment.MachineName)} AS srvname, {Tr.Lit(Environment.MachineName)} AS name, 'SQL Server' AS srvproduct, 'SQL Server' AS product, 0 AS is_linked",
@@ -206,14 +207,15 @@ public class Session
     static SqlError Map(SqliteException e)
     {
         var m = e.Message; Match x;
-        if ((x = Regex.Match(m, @"no such table: (?:\w+\.)?([^\s']+)")).Success) return new SqlError(208, $"Invalid object name '{x.Groups[1].Value}'.");
-        if ((x = Regex.Match(m, @"no such column: ([^\s']+)")).Success) return new SqlError(207, $"Invalid column name '{x.Groups[1].Value.Split('.').Last()}'.");
+        if ((x = Regex.Match(m, @"no such table: (?:\w+\.)?([^\s']+)")).Success) return new SqlError(208, $"Invalid object name '{x.Groups[1].Value.Trim('"')}'.");
+        if ((x = Regex.Match(m, @"no such column: ([^\s']+)")).Success) return new SqlError(207, $"Invalid column name '{x.Groups[1].Value.Split('.').Last().Trim('"')}'.");
         if ((x = Regex.Match(m, @"UNIQUE constraint failed: (\w+)\.")).Success) return new SqlError(2627, $"Violation of PRIMARY KEY constraint 'PK_{x.Groups[1].Value}'. Cannot insert duplicate key in object 'dbo.{x.Groups[1].Value}'.", 14);
         if ((x = Regex.Match(m, @"NOT NULL constraint failed: (\w+)\.(\w+)")).Success) return new SqlError(515, $"Cannot insert the value NULL into column '{x.Groups[2].Value}', table '{x.Groups[1].Value}'; column does not allow nulls. INSERT fails.");
         if ((x = Regex.Match(m, @"(?:table|view) ""?([^""\s]+)""? already exists")).Success) return new SqlError(2714, $"There is already an object named '{x.Groups[1].Value}' in the database.");
         if ((x = Regex.Match(m, @"no such function: (\w+)")).Success) return new SqlError(195, $"'{x.Groups[1].Value}' is not a recognized built-in function name.", 15);
         if (m.Contains("Conversion failed when converting date")) return new SqlError(241, "Conversion failed when converting date and/or time from character string.");
         if ((x = Regex.Match(m, @"Conversion failed[^']*'[^']*'[^.]*\.")).Success) return new SqlError(245, x.Value);
+        if ((x = Regex.Match(m, @"ambiguous column name: ([\w.]+)")).Success) return new SqlError(209, $"Ambiguous column name '{x.Groups[1].Value.Split('.').Last().Trim('\'', '"')}'.");
         if (m.Contains("syntax error")) return new SqlError(102, "Incorrect syntax: " + m, 15);
         return new SqlError(50000, m);
     }
