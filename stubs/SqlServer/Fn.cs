@@ -139,6 +139,7 @@ public static class Fn
         }
         if (a is string || b is string)
         {
+            if (bool.TryParse(a as string ?? b as string, out var bv) && (a is long || b is long)) return (a as long? ?? (bv ? 1L : 0L)).CompareTo(b as long? ?? (bv ? 1L : 0L));
             var s = (a as string ?? b as string);
             if (DateRx.IsMatch(s) || TryDate(s, 0, out _) && !double.TryParse(s, NumberStyles.Float, Inv, out _)) return ToDate(a).CompareTo(ToDate(b));
         }

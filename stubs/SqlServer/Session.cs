@@ -90,7 +90,7 @@ public class Session
             return b switch
             {
                 "tables" => $"SELECT {Tr.Lit(Db)} AS TABLE_CATALOG, 'dbo' AS TABLE_SCHEMA, name COLLATE NOCASE AS TABLE_NAME, CASE type WHEN 'view' THEN 'VIEW' ELSE 'BASE TABLE' END AS TABLE_TYPE FROM main.sqlite_master WHERE type IN ('table','view') AND name NOT LIKE 'sqlite%' AND name <> '__objects'",
-                "columns" => $"SELECT {Tr.Lit(Db)} AS TABLE_CATALOG, 'dbo' AS TABLE_SCHEMA, m.name COLLATE NOCASE AS TABLE_NAME, p.name COLLATE NOCASE AS COLUMN_NAME, p.cid + 1 AS ORDINAL_POSITION, p.dflt_value AS COLUMN_DEFAULT, CASE p.\"notnull\" WHEN 1 THEN 'NO' ELSE 'YES' END AS IS_NULLABLE, lower(CASE WHEN instr(p.type, '(') > 0 THEN substr(p.type, 1, instr(p.type, '(') - 1) ELSE p.type END) AS DATA_TYPE FROM main.sqlite_master m JOIN pragma_table_info(m.name) p WHERE m.type IN ('table','view')",
+                "columns" => $"SELECT {Tr.Lit(Db)} AS TABLE_CATALOG, 'dbo' AS TABLE_SCHEMA, m.name COLLATE NOCASE AS TABLE_NAME, p.name COLLATE NOCASE AS COLUMN_NAME, p.cid + 1 AS ORDINAL_POSITION, p.dflt_value AS COLUMN_DEFAULT, CASE p.\"notnull\" WHEN 1 THEN 'NO' ELSE 'YES' END AS IS_NULLABLE, replace(lower(CASE WHEN instr(p.type, '(') > 0 THEN substr(p.type, 1, instr(p.type, '(') - 1) ELSE p.type END), 'real ', '') AS DATA_TYPE FROM main.sqlite_master m JOIN pragma_table_info(m.name) p WHERE m.type IN ('table','view')",
                 "routines" => $"SELECT {Tr.Lit(Db)} AS ROUTINE_CATALOG, 'dbo' AS ROUTINE_SCHEMA, name COLLATE NOCASE AS ROUTINE_NAME, CASE type WHEN 'P' THEN 'PROCEDURE' ELSE 'FUNCTION' END AS ROUTINE_TYPE, definition AS ROUTINE_DEFINITION FROM main.__objects",
                 "views" => $"SELECT {Tr.Lit(Db)} AS TABLE_CATALOG, 'dbo' AS TABLE_SCHEMA, name AS TABLE_NAME FROM main.sqlite_master WHERE type = 'view'",
                 _ => null
@@ -120,7 +120,7 @@ public class Session
             bool auto = (c.ExecuteScalar() as string ?? "").Contains("AUTOINCREMENT");
             c.CommandText = $"PRAGMA table_info({Tr.Q(table)})";
             using var r = c.ExecuteReader();
-            while (r.Read()) l.Add((r.GetString(1), r.GetString(2), auto && r.GetInt32(5) == 1 && r.GetString(2) == "INTEGER"));
+            while (r.Read()) l.Add((r.GetString(1), Decl(r.GetString(2)), auto && r.GetInt32(5) == 1 && r.GetString(2) == "INTEGER"));
         }
         return colCache[table] = l;
     }
@@ -201,9 +201,10 @@ public class Session
     {
         var res = new string[n];
         if (SQLitePCL.raw.sqlite3_prepare_v2(Conn.Handle, sql, out var stmt) == 0)
-            using (stmt) for (int i = 0; i < n; i++) res[i] = SQLitePCL.raw.sqlite3_column_decltype(stmt, i).utf8_to_string();
+            using (stmt) for (int i = 0; i < n; i++) res[i] = Decl(SQLitePCL.raw.sqlite3_column_decltype(stmt, i).utf8_to_string());
         return res;
     }
+    static string Decl(string t) => t != null && t.StartsWith("real ", StringComparison.OrdinalIgnoreCase) ? t[5..] : t;
     static SqlError Map(SqliteException e)
     {
         var m = e.Message; Match x;
@@ -543,7 +544,8 @@ public class Session
         if (c.ComputedColumnExpression != null) return sb + " AS (" + new Tr(this).E(c.ComputedColumnExpression) + ")";
         var type = Regex.Replace(c.DataType != null ? Tr.TypeText(c.DataType) : "sql_variant", @"\(\s*max\s*\)", "(2147483647)", RegexOptions.IgnoreCase);
         if (c.IdentityOptions != null && !alter) return sb + " INTEGER PRIMARY KEY AUTOINCREMENT";
-        sb.Append(' ').Append(type);
+        // "real " gives decimal and money columns SQLite's REAL affinity, so 15 / 100 divides as SQL Server's decimal does
+        sb.Append(' ').Append(Regex.IsMatch(type, "^(decimal|numeric|money|smallmoney)", RegexOptions.IgnoreCase) ? "real " + type : type);
         foreach (var k in c.Constraints)
         {
             if (k is NullableConstraintDefinition { Nullable: false } && !alter) sb.Append(" NOT NULL");

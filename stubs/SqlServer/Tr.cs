@@ -249,8 +249,9 @@ public class Tr
     // ---------- predicates ----------
     static bool DateLike(string s) => Fn.TryDate(s, 0, out _) && !double.TryParse(s, out _);
     bool DateConst(ScalarExpression e) => e is StringLiteral s && DateLike(s.Value) || e is VariableReference v && S.VarValue(v.Name) is string vs && DateLike(vs);
+    static bool BoolLit(ScalarExpression e) => e is StringLiteral s && (s.Value.Equals("true", StringComparison.OrdinalIgnoreCase) || s.Value.Equals("false", StringComparison.OrdinalIgnoreCase));
     string Cmp(ScalarExpression a, string op, ScalarExpression b) =>
-        (DateConst(a) && !DateConst(b)) || (DateConst(b) && !DateConst(a)) ? $"tsql_cmp({E(a)}, {E(b)}) {op} 0" : $"{E(a)} {op} {E(b)}";
+        (DateConst(a) && !DateConst(b)) || (DateConst(b) && !DateConst(a)) || BoolLit(a) != BoolLit(b) ? $"tsql_cmp({E(a)}, {E(b)}) {op} 0" : $"{E(a)} {op} {E(b)}";
     public string B(BooleanExpression b)
     {
         switch (b)
