@@ -19,6 +19,12 @@ public class Session
     enum Flow { Next, Break, Continue, Return }
     static readonly ConcurrentDictionary<int, Session> All = new();
     static readonly ConcurrentDictionary<string, TSqlFragment> ParseCache = new();
+    // The session whose open transaction holds a database's write lock: SQLite has one writer per file, so a
+    // plain write of another session runs inside that transaction rather than wait for it (SQL Server locks rows).
+    static readonly ConcurrentDictionary<string, Session> Writers = new();
+    public readonly object Gate = new();
+    string Key => DbFile(Db).ToLowerInvariant();
+    void Unown() { if (Db != null && Writers.TryGetValue(Key, out var o) && o == this) Writers.TryRemove(Key, out _); }
     readonly TdsConnection T;
     public string Db, LoginDb; public SqliteConnection Conn; public int Spid;
     Frame frame = new();
@@ -27,7 +33,7 @@ public class Session
     readonly Dictionary<string, List<(string name, string type, bool ident)>> colCache = new(StringComparer.OrdinalIgnoreCase);
 
     public Session(TdsConnection t) { T = t; Spid = Interlocked.Increment(ref Program.NextSpid); All[Spid] = this; }
-    public void Close() { All.TryRemove(Spid, out _); Conn?.Dispose(); }
+    public void Close() { All.TryRemove(Spid, out _); Unown(); Conn?.Dispose(); }
     void Kill(int spid)
     {
         if (spid == Spid) throw new SqlError(6104, "Cannot use KILL to kill your own process.");
@@ -60,7 +66,7 @@ public class Session
         if (LoginDb == null && !File.Exists(DbFile("master"))) OpenFile(DbFile("master"), null).Dispose();
         var real = FindDb(name) ?? throw new SqlError(911, $"Database '{name}' does not exist. Make sure that the name is entered correctly.");
         var old = Db;
-        Conn?.Dispose(); attached.Clear(); colCache.Clear(); tranCount = 0;
+        Unown(); Conn?.Dispose(); attached.Clear(); colCache.Clear(); tranCount = 0;
         Conn = OpenFile(DbFile(real), this);
         Db = real; LoginDb ??= real;
         T.Env(1, real, old ?? "master");
@@ -68,7 +74,7 @@ public class Session
     public void Reset()
     {
         if (InTran) Sql("ROLLBACK");
-        tranCount = 0; noCount = false; frame = new Frame();
+        Unown(); tranCount = 0; noCount = false; frame = new Frame();
         Use(LoginDb);
     }
     bool InTran => SQLitePCL.raw.sqlite3_get_autocommit(Conn.Handle) == 0;
@@ -165,9 +171,9 @@ public class Session
         if (!frame.Vars.TryGetValue(name, out var cur)) throw new SqlError(137, $"Must declare the scalar variable \"{name}\".", 15);
         frame.Vars[name] = (cur.type, Fn.Conv(cur.type, v));
     }
-    SqliteCommand Cmd(string sql, Tr tr)
+    SqliteCommand Cmd(string sql, Tr tr, SqliteConnection conn = null)
     {
-        var c = Conn.CreateCommand(); c.CommandText = sql; c.CommandTimeout = 60;
+        var c = (conn ?? Conn).CreateCommand(); c.CommandText = sql; c.CommandTimeout = 60;
         if (tr != null)
             foreach (var v in tr.Used)
             {
@@ -176,7 +182,16 @@ public class Session
             }
         return c;
     }
-    int Sql(string sql, Tr tr = null) { try { using var c = Cmd(sql, tr); return c.ExecuteNonQuery(); } catch (SqliteException e) { throw Map(e); } }
+    int Sql(string sql, Tr tr = null, bool write = false)
+    {
+        try
+        {
+            if (write && !InTran && Writers.TryGetValue(Key, out var o) && o != this)
+                lock (o.Gate) { using var oc = Cmd(sql, tr, o.Conn); return oc.ExecuteNonQuery(); }
+            using var c = Cmd(sql, tr); return c.ExecuteNonQuery();
+        }
+        catch (SqliteException e) { throw Map(e); }
+    }
     object Scalar(string exprSql, Tr tr)
     {
         try { using var c = Cmd("SELECT " + exprSql, tr); var v = c.ExecuteScalar(); return v is DBNull ? null : v; } catch (SqliteException e) { throw Map(e); }
@@ -286,9 +301,9 @@ public class Session
         switch (st)
         {
             case SelectStatement s: DoSelect(s); break;
-            case InsertStatement i: RowCount = Sql(Insert(i.InsertSpecification, tr, tr.Ctes(i.WithCtesAndXmlNamespaces)), tr); Done(0xC3, RowCount); break;
-            case UpdateStatement u: RowCount = Sql(tr.Ctes(u.WithCtesAndXmlNamespaces) + Update(u.UpdateSpecification, tr), tr); Done(0xC5, RowCount); break;
-            case DeleteStatement d: RowCount = Sql(tr.Ctes(d.WithCtesAndXmlNamespaces) + Delete(d.DeleteSpecification, tr), tr); Done(0xC4, RowCount); break;
+            case InsertStatement i: RowCount = Sql(Insert(i.InsertSpecification, tr, tr.Ctes(i.WithCtesAndXmlNamespaces)), tr, true); Done(0xC3, RowCount); break;
+            case UpdateStatement u: RowCount = Sql(tr.Ctes(u.WithCtesAndXmlNamespaces) + Update(u.UpdateSpecification, tr), tr, true); Done(0xC5, RowCount); break;
+            case DeleteStatement d: RowCount = Sql(tr.Ctes(d.WithCtesAndXmlNamespaces) + Delete(d.DeleteSpecification, tr), tr, true); Done(0xC4, RowCount); break;
             case MergeStatement m: Merge(m.MergeSpecification); break;
             case DeclareVariableStatement dv:
                 foreach (var d in dv.Declarations)
@@ -701,17 +716,17 @@ public class Session
     // ---------- transactions ----------
     void Begin(bool env)
     {
-        if (tranCount++ == 0 && !InTran) { Sql("BEGIN IMMEDIATE"); tranId++; if (env) T.EnvTran(8, tranId); }
+        if (tranCount++ == 0 && !InTran) { Sql("BEGIN IMMEDIATE"); Writers[Key] = this; tranId++; if (env) T.EnvTran(8, tranId); }
     }
     void Commit(bool env)
     {
         if (tranCount == 0) throw new SqlError(3902, "The COMMIT TRANSACTION request has no corresponding BEGIN TRANSACTION.");
-        if (--tranCount == 0 && InTran) { Sql("COMMIT"); if (env) T.EnvTran(9, tranId); }
+        if (--tranCount == 0 && InTran) { Sql("COMMIT"); Unown(); if (env) T.EnvTran(9, tranId); }
     }
     void Rollback(bool env)
     {
         if (tranCount == 0) throw new SqlError(3903, "The ROLLBACK TRANSACTION request has no corresponding BEGIN TRANSACTION.");
-        tranCount = 0; if (InTran) Sql("ROLLBACK"); if (env) T.EnvTran(10, tranId);
+        tranCount = 0; if (InTran) Sql("ROLLBACK"); Unown(); if (env) T.EnvTran(10, tranId);
     }
     public void TransactionRequest(BinaryReader r)
     {

@@ -250,7 +250,7 @@ public class TdsConnection
                 case 0x12: PreLogin(); break;
                 case 0x10: Login(data); break;
                 case 0x06: Done(0xFD, 0x20, 0, 0); Flush(); continue;
-                default:
+                default: lock (session.Gate) {
                     if ((status & 0x18) != 0) { session.Reset(); Env(18, null, null); }
                     SkipHeaders(r);
                     try
@@ -261,7 +261,7 @@ public class TdsConnection
                     }
                     catch (SqlError e) { Error(e); Done(0xFD, 0x02, 0, 0); }
                     catch (Exception e) { Console.WriteLine(e); Error(new SqlError(50000, e.Message)); Done(0xFD, 0x02, 0, 0); }
-                    break;
+                    break; }
             }
             Flush();
         }
