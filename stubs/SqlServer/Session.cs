@@ -419,7 +419,7 @@ public class Session
                     Sql($"DELETE FROM __objects WHERE name = {Tr.Lit(n)}");
                 }
                 break;
-            case CreateTriggerStatement or AlterTriggerStatement or DropTriggerStatement or EnableDisableTriggerStatement: Console.WriteLine("trigger statement ignored"); break;
+            case CreateTypeTableStatement or CreateTriggerStatement or AlterTriggerStatement or DropTriggerStatement or EnableDisableTriggerStatement: Console.WriteLine(st.GetType().Name + " ignored"); break;
             default: throw new SqlError(40000, $"The SQL Server stand-in does not run {st.GetType().Name}.");
         }
         return Flow.Next;

@@ -1,6 +1,7 @@
 // Stand-in for Microsoft SQL Server's network side: a TDS 7.4 listener on 127.0.0.1 that the program's
 // System.Data.SqlClient connects to (prelogin without encryption, any login, SQL batches, RPC, transactions).
-// Settings: SQLSTANDIN_PORT (default 1433) and SQLSTANDIN_DATA (data folder, default ./sqldata), or args: port folder.
+// Settings: SQLSTANDIN_PORT (default 1433) and SQLSTANDIN_DATA (data folder, default ./sqldata), or args: port folder;
+// SQLSTANDIN_BROWSER_PORT (UDP, default 1434, 0 = off) answers instance names such as .\SQLEXPRESS with that port.
 using System.Net;
 using System.Net.Sockets;
 using System.Text;
@@ -16,6 +17,8 @@ public static class Program
         int port = int.Parse(args.Length > 0 ? args[0] : Environment.GetEnvironmentVariable("SQLSTANDIN_PORT") ?? "1433");
         DataDir = Path.GetFullPath(args.Length > 1 ? args[1] : Environment.GetEnvironmentVariable("SQLSTANDIN_DATA") ?? "sqldata");
         Directory.CreateDirectory(DataDir);
+        int browser = int.Parse(Environment.GetEnvironmentVariable("SQLSTANDIN_BROWSER_PORT") ?? "1434");
+        if (browser > 0) new Thread(() => Browser(browser, port)) { IsBackground = true }.Start();
         var l = new TcpListener(IPAddress.Loopback, port);
         l.Start();
         Console.WriteLine($"SQL Server stand-in listening on 127.0.0.1:{port}, data in {DataDir}");
@@ -24,6 +27,24 @@ public static class Program
             var c = l.AcceptTcpClient();
             new Thread(() => { try { new TdsConnection(c).Run(); } catch (Exception e) { Console.WriteLine("session ended: " + e.Message); } finally { c.Close(); } }) { IsBackground = true }.Start();
         }
+    }
+    /// <summary>SQL Server Browser (SSRP on UDP): tells a client that names an instance (host\SQLEXPRESS) the TCP port.</summary>
+    static void Browser(int udpPort, int tcpPort)
+    {
+        try
+        {
+            using var u = new UdpClient(new IPEndPoint(IPAddress.Loopback, udpPort));
+            while (true)
+            {
+                IPEndPoint from = null; var req = u.Receive(ref from);
+                if (req.Length == 0 || req[0] is not (3 or 4)) continue;
+                var inst = req[0] == 4 ? Encoding.ASCII.GetString(req, 1, req.Length - 1).TrimEnd('\0') : "MSSQLSERVER";
+                var body = Encoding.ASCII.GetBytes($"ServerName;{Environment.MachineName};InstanceName;{inst};IsClustered;No;Version;12.0.2000.8;tcp;{tcpPort};;");
+                var resp = new byte[3 + body.Length]; resp[0] = 5; resp[1] = (byte)body.Length; resp[2] = (byte)(body.Length >> 8); body.CopyTo(resp, 3);
+                u.Send(resp, resp.Length, from);
+            }
+        }
+        catch (Exception e) { Console.WriteLine("browser: " + e.Message); }
     }
 }
 
