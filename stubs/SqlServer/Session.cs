@@ -283,16 +283,64 @@ public class Session
         if (vals.Any(v => v is byte[])) return new() { Tok = 0xA5, Plp = true };
         return TdsType.NVarChar(vals.Any(v => Fn.ToStr(v).Length > 4000));
     }
-    static string Hint(ScalarExpression e) => e switch
+    // The SQL type SQL Server would give a select list expression, from the declared types of the columns it uses.
+    string Hint(ScalarExpression e, QuerySpecification q)
     {
-        CastCall c => Tr.TypeText(c.DataType), ConvertCall c => Tr.TypeText(c.DataType), ParenthesisExpression p => Hint(p.Expression),
-        FunctionCall f => f.FunctionName.Value.ToUpperInvariant() switch
+        string H(ScalarExpression x) => Hint(x, q);
+        static bool Dec(string t) => t != null && Regex.IsMatch(t, "^(decimal|numeric|money|smallmoney)", RegexOptions.IgnoreCase);
+        static bool Flt(string t) => t != null && Regex.IsMatch(t, "^(float|real)", RegexOptions.IgnoreCase);
+        static int Scale(string t) => t == null ? 0 : t.StartsWith("money", StringComparison.OrdinalIgnoreCase) ? 4 : Regex.Match(t, @",\s*(\d+)") is var m && m.Success ? int.Parse(m.Groups[1].Value) : 0;
+        switch (e)
         {
-            "COUNT" or "LEN" or "CHARINDEX" or "DATEDIFF" or "YEAR" or "MONTH" or "DAY" or "DATEPART" or "ROW_NUMBER" or "RANK" or "DENSE_RANK" => "int",
-            "GETDATE" or "SYSDATETIME" or "DATEADD" => "datetime", "ISNULL" or "COALESCE" => Hint(f.Parameters[0]), _ => null
-        },
-        StringLiteral => "nvarchar", _ => null
-    };
+            case CastCall c: return Tr.TypeText(c.DataType);
+            case ConvertCall c: return Tr.TypeText(c.DataType);
+            case ParenthesisExpression p: return H(p.Expression);
+            case ColumnReferenceExpression c when c.ColumnType == ColumnType.Regular: return ColType(c.MultiPartIdentifier.Identifiers, q);
+            case StringLiteral: return "nvarchar";
+            case IntegerLiteral: return "int";
+            case NumericLiteral n: return $"decimal(38,{(n.Value.Contains('.') ? n.Value.Length - n.Value.IndexOf('.') - 1 : 0)})";
+            case CoalesceExpression co: return co.Expressions.Select(H).FirstOrDefault(t => t != null);
+            case SearchedCaseExpression sc: return sc.WhenClauses.Select(w => H(w.ThenExpression)).FirstOrDefault(t => t != null) ?? H(sc.ElseExpression);
+            case SimpleCaseExpression si: return si.WhenClauses.Select(w => H(w.ThenExpression)).FirstOrDefault(t => t != null) ?? H(si.ElseExpression);
+            case ScalarSubquery { QueryExpression: QuerySpecification sq } when sq.SelectElements.Count == 1 && sq.SelectElements[0] is SelectScalarExpression se: return Hint(se.Expression, sq);
+            case UnaryExpression u: return H(u.Expression);
+            case BinaryExpression b:
+                {
+                    string x = H(b.FirstExpression), y = H(b.SecondExpression);
+                    if (Dec(x) || Dec(y)) return Flt(x) || Flt(y) ? "float" : $"decimal(38,{Math.Max(Scale(x), Scale(y))})";
+                    if (Flt(x) || Flt(y)) return "float";
+                    return x == y ? x : null;
+                }
+            case FunctionCall f:
+                var ps = f.Parameters;
+                switch (f.FunctionName.Value.ToUpperInvariant())
+                {
+                    case "COUNT" or "LEN" or "CHARINDEX" or "DATEDIFF" or "YEAR" or "MONTH" or "DAY" or "DATEPART" or "ROW_NUMBER" or "RANK" or "DENSE_RANK": return "int";
+                    case "COUNT_BIG": return "bigint";
+                    case "GETDATE" or "SYSDATETIME" or "GETUTCDATE": return "datetime";
+                    case "DATEADD": return H(ps[2]) ?? "datetime";
+                    case "SUM": return H(ps[0]) is string t && Dec(t) ? $"decimal(38,{Scale(t)})" : H(ps[0]);
+                    case "AVG": return H(ps[0]) is string a && (Dec(a) || Flt(a)) ? a : null;
+                    case "MIN" or "MAX" or "ABS" or "ROUND" or "FLOOR" or "CEILING" or "ISNULL": return ps.Count > 0 ? H(ps[0]) ?? (ps.Count > 1 ? H(ps[1]) : null) : null;
+                }
+                return null;
+            default: return null;
+        }
+    }
+    string ColType(IList<Identifier> ids, QuerySpecification q)
+    {
+        string col = ids[^1].Value, qual = ids.Count > 1 ? ids[^2].Value : null;
+        foreach (var t in q?.FromClause?.TableReferences.SelectMany(Flat) ?? Enumerable.Empty<TableReference>())
+        {
+            var alias = (t as TableReferenceWithAlias)?.Alias?.Value ?? (t as NamedTableReference)?.SchemaObject.BaseIdentifier.Value;
+            if (qual != null && !qual.Equals(alias, StringComparison.OrdinalIgnoreCase)) continue;
+            if (t is NamedTableReference n && Columns(n.SchemaObject.BaseIdentifier.Value).FirstOrDefault(c => c.name.Equals(col, StringComparison.OrdinalIgnoreCase)) is { name: not null } hit) return hit.type;
+            if (t is QueryDerivedTable { QueryExpression: QuerySpecification inner } && inner.SelectElements.OfType<SelectScalarExpression>().FirstOrDefault(e => Tr.ColName(e)?.Equals(col, StringComparison.OrdinalIgnoreCase) == true) is SelectScalarExpression se)
+                return Hint(se.Expression, inner);
+        }
+        return null;
+    }
+    static IEnumerable<TableReference> Flat(TableReference t) => t is JoinTableReference j ? Flat(j.FirstTableReference).Concat(Flat(j.SecondTableReference)) : t is JoinParenthesisTableReference p ? Flat(p.Join) : new[] { t };
 
     // ---------- statements ----------
     Flow Exec(TSqlStatement st)
@@ -461,7 +509,7 @@ public class Session
         if (spec != null && spec.SelectElements.All(e => e is SelectScalarExpression) && spec.SelectElements.Count == names.Length)
         {
             names = spec.SelectElements.Select(Tr.ColName).ToArray();
-            hints = spec.SelectElements.Select(e => Hint(((SelectScalarExpression)e).Expression)).ToArray();
+            hints = spec.SelectElements.Select(e => Hint(((SelectScalarExpression)e).Expression, spec)).ToArray();
         }
         SendRows(rs, names, decl, hints);
     }
