@@ -67,7 +67,7 @@ CREATE TABLE [dbo].[Acc_Gen_SettingAccount] (
 GO
 CREATE TABLE [dbo].[Acc_Gen_SettingVoucher] (
     [ID] int NULL DEFAULT 0,
-    [VoucherNo] int NULL DEFAULT 0,
+    [VoucherNo] nvarchar(255) NULL,
     [TypeVoucher] int NULL DEFAULT 0,
     [CompanyID] int NULL DEFAULT 0,
     [BranchID] int NULL DEFAULT 0
@@ -106,8 +106,8 @@ CREATE TABLE [dbo].[Acc_Tran_day] (
 );
 GO
 CREATE TABLE [dbo].[Acc_VoutcherType] (
-    [AccountCredit] float NULL DEFAULT 0,
-    [AccountDept] nvarchar(255) NULL,
+    [AccountCredit] nvarchar(450) NULL,
+    [AccountDept] nvarchar(450) NULL,
     [BranchID] int NULL DEFAULT 0,
     [CompanyID] int NULL DEFAULT 0,
     [VoutcherTypeChartID] int NULL DEFAULT 0,
@@ -168,15 +168,15 @@ CREATE TABLE [dbo].[AccountDetail] (
 );
 GO
 CREATE TABLE [dbo].[AccountIntegration] (
-    [BoxAccount] int NULL DEFAULT 0,
+    [BoxAccount] nvarchar(450) NULL,
     [BranchID] int NULL DEFAULT 0,
     [CompanyID] int NULL DEFAULT 0,
     [CompID] int NULL DEFAULT 0,
-    [PurchasesAccount] int NULL DEFAULT 0,
-    [ReturnPurchasesAccount] int NULL DEFAULT 0,
-    [ReturnSalesAccount] int NULL DEFAULT 0,
-    [SalesAccount] int NULL DEFAULT 0,
-    [TaxAccount] int NULL DEFAULT 0
+    [PurchasesAccount] nvarchar(450) NULL,
+    [ReturnPurchasesAccount] nvarchar(450) NULL,
+    [ReturnSalesAccount] nvarchar(450) NULL,
+    [SalesAccount] nvarchar(450) NULL,
+    [TaxAccount] nvarchar(450) NULL
 );
 GO
 CREATE TABLE [dbo].[ActionAccount] (
@@ -478,7 +478,7 @@ CREATE TABLE [dbo].[CustomerCars] (
     [CarImage] varbinary(max) NULL,
     [CarOdometer] nvarchar(255) NULL,
     [CreateDate] datetime NULL,
-    [Cust_CarNumber] int NULL DEFAULT 0,
+    [Cust_CarNumber] nvarchar(50) NULL,
     [Cust_ID] int NULL DEFAULT 0,
     [Note] nvarchar(255) NULL,
     [CompID] int NULL DEFAULT 0,
@@ -540,7 +540,7 @@ CREATE TABLE [dbo].[Customers] (
     [Notes] nvarchar(255) NULL,
     [Phone2] nvarchar(255) NULL,
     [PointsCard] nvarchar(255) NULL,
-    [PriceType] float NULL DEFAULT 0,
+    [PriceType] int NULL DEFAULT 0,
     [RegionID] int NULL DEFAULT 0,
     [Register_Date] datetime NULL,
     [StartDate] datetime NULL,
@@ -608,7 +608,7 @@ CREATE TABLE [dbo].[CustomersGroups] (
     [Notes] nvarchar(255) NULL,
     [Phone2] nvarchar(255) NULL,
     [PointsCard] nvarchar(255) NULL,
-    [PriceType] float NULL DEFAULT 0,
+    [PriceType] int NULL DEFAULT 0,
     [RegionID] int NULL DEFAULT 0,
     [Register_Date] datetime NULL,
     [StartDate] datetime NULL,
@@ -778,7 +778,7 @@ CREATE TABLE [dbo].[Hold_Table] (
     [btnPrintProfoma] int NULL DEFAULT 0,
     [CasheerNo] int NULL DEFAULT 0,
     [CompID] int NULL DEFAULT 0,
-    [Cust_CarNumber] int NULL DEFAULT 0,
+    [Cust_CarNumber] nvarchar(50) NULL,
     [CustomerID] int NULL DEFAULT 0,
     [Hold_Number] int NULL DEFAULT 0,
     [Hold_Status] int NULL DEFAULT 0,
@@ -915,9 +915,9 @@ CREATE TABLE [dbo].[MasterInvoiceTemp] (
     [CardType] nvarchar(255) NULL,
     [CarOdometer] float NULL DEFAULT 0,
     [Cashier_No] int NULL DEFAULT 0,
-    [Cheque_No] int NULL DEFAULT 0,
+    [Cheque_No] nvarchar(255) NULL,
     [Company_No] int NULL DEFAULT 0,
-    [Cust_CarNumber] nvarchar(255) NULL,
+    [Cust_CarNumber] nvarchar(50) NULL,
     [Customer_No] int NULL DEFAULT 0,
     [Delivery_Man_No] int NULL DEFAULT 0,
     [Delivery_Status_No] int NULL DEFAULT 0,
@@ -1223,7 +1223,7 @@ CREATE TABLE [dbo].[PreMasterInvoice] (
     [BranchID] int NULL DEFAULT 0,
     [Capten_No] int NULL DEFAULT 0,
     [Cashier_No] int NULL DEFAULT 0,
-    [Cheque_No] int NULL DEFAULT 0,
+    [Cheque_No] nvarchar(255) NULL,
     [Company_No] int NULL DEFAULT 0,
     [CompID] int NULL DEFAULT 0,
     [Customer_No] int NULL DEFAULT 0,
@@ -1248,8 +1248,8 @@ CREATE TABLE [dbo].[PreMasterInvoice] (
 GO
 CREATE TABLE [dbo].[PriceType] (
     [Price_ID] int NULL DEFAULT 0,
-    [PriceDecAr] float NULL DEFAULT 0,
-    [PriceDecEn] float NULL DEFAULT 0
+    [PriceDecAr] nvarchar(255) NULL,
+    [PriceDecEn] nvarchar(255) NULL
 );
 GO
 CREATE TABLE [dbo].[PrinterInformation] (
@@ -1307,7 +1307,7 @@ GO
 CREATE TABLE [dbo].[PurchaseSlaveTable] (
     [BranchID] int NULL DEFAULT 0,
     [CompID] int NULL DEFAULT 0,
-    [Item_Barcode] nvarchar(255) NULL
+    [Item_Barcode] nvarchar(50) NULL
 );
 GO
 CREATE TABLE [dbo].[PurchaseType] (
@@ -1431,11 +1431,11 @@ CREATE TABLE [dbo].[SecMasterPurchase] (
     [Branch_No] int NULL DEFAULT 0,
     [Cashier_No] int NULL DEFAULT 0,
     [Change_Value] float NULL DEFAULT 0,
-    [Cheque_No] int NULL DEFAULT 0,
+    [Cheque_No] nvarchar(255) NULL,
     [Company_No] int NULL DEFAULT 0,
     [CompID] int NULL DEFAULT 0,
     [Gift_Card_No] nvarchar(255) NULL,
-    [InvoiceWithTax] float NULL DEFAULT 0,
+    [InvoiceWithTax] bit NULL DEFAULT 0,
     [Note] nvarchar(255) NULL,
     [Order_Type_No] int NULL DEFAULT 0,
     [Paid_Value] float NULL DEFAULT 0,
@@ -1449,7 +1449,7 @@ CREATE TABLE [dbo].[SecMasterPurchase] (
     [Sell_Time] datetime NULL,
     [Store_No] int NULL DEFAULT 0,
     [Supplier_No] int NULL DEFAULT 0,
-    [SupplierInvoiceNumber] int NULL DEFAULT 0,
+    [SupplierInvoiceNumber] nvarchar(255) NULL,
     [Tax_free_Card_No] nvarchar(255) NULL,
     [Year] int NULL DEFAULT 0
 );
@@ -1457,7 +1457,7 @@ GO
 CREATE TABLE [dbo].[SecSlavePurchase] (
     [Discount_Per] float NULL DEFAULT 0,
     [IndexRow] int NULL DEFAULT 0,
-    [Item_Barcode] nvarchar(255) NULL,
+    [Item_Barcode] nvarchar(50) NULL,
     [Item_Cost] float NULL DEFAULT 0,
     [Products_Desc] nvarchar(255) NULL,
     [Purchase_No] int NULL DEFAULT 0,
@@ -1477,7 +1477,7 @@ CREATE TABLE [dbo].[SelseMan] (
 );
 GO
 CREATE TABLE [dbo].[Serial] (
-    [ProdectID] int NULL DEFAULT 0,
+    [ProdectID] nvarchar(50) NULL,
     [SerialNumberID] nvarchar(255) NULL
 );
 GO
@@ -1559,7 +1559,7 @@ CREATE TABLE [dbo].[SlaveAltrativProduct] (
     [BranchID] int NULL DEFAULT 0,
     [CompID] int NULL DEFAULT 0,
     [Inv_No] int NULL DEFAULT 0,
-    [Item_Barcode] nvarchar(255) NULL,
+    [Item_Barcode] nvarchar(50) NULL,
     [Item_Cost] float NULL DEFAULT 0,
     [Products_Desc] nvarchar(255) NULL,
     [Qty] float NULL DEFAULT 0,
@@ -1585,14 +1585,14 @@ CREATE TABLE [dbo].[SlaveDTable] (
     [IndexRow] int NULL DEFAULT 0,
     [isFamilyCombo] bit NULL DEFAULT 0,
     [IsLocalOrder] bit NULL DEFAULT 0,
-    [Item_Barcode] nvarchar(255) NULL,
+    [Item_Barcode] nvarchar(50) NULL,
     [Item_Cost] float NULL DEFAULT 0,
     [Item_ID] int NULL DEFAULT 0,
     [NumberOfPrint] int NULL DEFAULT 0,
     [OldHoldNumber] int NULL DEFAULT 0,
     [Phone1] nvarchar(255) NULL,
     [Phone2] nvarchar(255) NULL,
-    [Price_Type] float NULL DEFAULT 0,
+    [Price_Type] int NULL DEFAULT 0,
     [Ptoducts_Desc] nvarchar(255) NULL,
     [Qty] float NULL DEFAULT 0,
     [QtyInHold] float NULL DEFAULT 0,
@@ -1631,11 +1631,11 @@ CREATE TABLE [dbo].[SlaveInv] (
 GO
 CREATE TABLE [dbo].[SlaveInvTemp] (
     [BranchNo] int NULL DEFAULT 0,
-    [Cust_CarNumber] int NULL DEFAULT 0,
+    [Cust_CarNumber] nvarchar(50) NULL,
     [Discount_Per] float NULL DEFAULT 0,
     [IndexRow] int NULL DEFAULT 0,
     [Inv_No] int NULL DEFAULT 0,
-    [Item_Barcode] nvarchar(255) NULL,
+    [Item_Barcode] nvarchar(50) NULL,
     [Item_Cost] float NULL DEFAULT 0,
     [OfferPrice] float NULL DEFAULT 0,
     [OfferQty] float NULL DEFAULT 0,
@@ -1693,7 +1693,7 @@ GO
 CREATE TABLE [dbo].[SlaveStaffMeals] (
     [Discount_Per] float NULL DEFAULT 0,
     [IndexRow] int NULL DEFAULT 0,
-    [Item_Barcode] nvarchar(255) NULL,
+    [Item_Barcode] nvarchar(50) NULL,
     [Item_Cost] float NULL DEFAULT 0,
     [Master_No] int NULL DEFAULT 0,
     [Ptoducts_Desc] nvarchar(255) NULL,
@@ -1711,13 +1711,13 @@ CREATE TABLE [dbo].[SlaveTable] (
     [BranchID] int NULL DEFAULT 0,
     [CompID] int NULL DEFAULT 0,
     [CurrentCarOdometer] nvarchar(255) NULL,
-    [Cust_CarNumber] int NULL DEFAULT 0,
+    [Cust_CarNumber] nvarchar(50) NULL,
     [CustomerID] int NULL DEFAULT 0,
     [CustomerName] nvarchar(255) NULL,
     [Discount_Per] float NULL DEFAULT 0,
     [IndexRow] int NULL DEFAULT 0,
     [isFamilyCombo] nvarchar(255) NULL,
-    [Item_Barcode] nvarchar(255) NULL,
+    [Item_Barcode] nvarchar(50) NULL,
     [Item_Cost] float NULL DEFAULT 0,
     [Item_ID] int NULL DEFAULT 0,
     [N_Set] nvarchar(255) NULL,
@@ -1726,7 +1726,7 @@ CREATE TABLE [dbo].[SlaveTable] (
     [OfferQty] float NULL DEFAULT 0,
     [OldCarOdometer] nvarchar(255) NULL,
     [OldHoldNumber] int NULL DEFAULT 0,
-    [Price_Type] float NULL DEFAULT 0,
+    [Price_Type] int NULL DEFAULT 0,
     [Ptoducts_Desc] nvarchar(255) NULL,
     [Qty] float NULL DEFAULT 0,
     [QtyInHold] int NULL DEFAULT 0,
@@ -1747,7 +1747,7 @@ CREATE TABLE [dbo].[SlaveWastedAndSample] (
     [CompID] int NULL DEFAULT 0,
     [Discount_Per] float NULL DEFAULT 0,
     [IndexRow] int NULL DEFAULT 0,
-    [Item_Barcode] nvarchar(255) NULL,
+    [Item_Barcode] nvarchar(50) NULL,
     [Item_Cost] float NULL DEFAULT 0,
     [Master_No] int NULL DEFAULT 0,
     [MasterWS_Type] int NULL DEFAULT 0,
@@ -1767,7 +1767,7 @@ CREATE TABLE [dbo].[SlavInvPre] (
     [Discount_Per] decimal(18,3) NULL DEFAULT 0,
     [IndexRow] int NULL DEFAULT 0,
     [Inv_No] int NULL DEFAULT 0,
-    [Item_Barcode] nvarchar(255) NULL,
+    [Item_Barcode] nvarchar(50) NULL,
     [Item_Cost] decimal(18,3) NULL DEFAULT 0,
     [OfferPrice] decimal(18,3) NULL DEFAULT 0,
     [OfferQty] decimal(18,3) NULL DEFAULT 0,
@@ -1785,7 +1785,7 @@ CREATE TABLE [dbo].[Stores] (
     [BranchID] int NULL DEFAULT 0,
     [BranchNo] int NULL DEFAULT 0,
     [CompID] int NULL DEFAULT 0,
-    [CostAccount] float NULL DEFAULT 0,
+    [CostAccount] nvarchar(450) NULL,
     [PurchasesStore] int NULL DEFAULT 0,
     [SalesStore] int NULL DEFAULT 0,
     [Store_Address] nvarchar(255) NULL,
@@ -1916,7 +1916,7 @@ CREATE TABLE [dbo].[Tbl_Premiums] (
     [PaidValue] float NULL DEFAULT 0,
     [PremiumCounts] nvarchar(255) NULL,
     [PremiumValue] float NULL DEFAULT 0,
-    [VoucherNo] int NULL DEFAULT 0,
+    [VoucherNo] nvarchar(255) NULL,
     [PremiumDate] datetime NULL,
     [CompID] int NULL DEFAULT 0,
     [BranchID] int NULL DEFAULT 0
@@ -1994,14 +1994,14 @@ CREATE TABLE [dbo].[TempCancelSlaveTable] (
     [Discount_Per] float NULL DEFAULT 0,
     [IndexRow] int NULL DEFAULT 0,
     [isFamilyCombo] nvarchar(255) NULL,
-    [Item_Barcode] nvarchar(255) NULL,
+    [Item_Barcode] nvarchar(50) NULL,
     [Item_Cost] float NULL DEFAULT 0,
     [Item_ID] int NULL DEFAULT 0,
     [N_Set] nvarchar(255) NULL,
     [NumberOfPrint] nvarchar(255) NULL,
     [OldHoldNumber] int NULL DEFAULT 0,
     [Order_No] int NULL DEFAULT 0,
-    [Price_Type] float NULL DEFAULT 0,
+    [Price_Type] int NULL DEFAULT 0,
     [Ptoducts_Desc] nvarchar(255) NULL,
     [Qty] float NULL DEFAULT 0,
     [QtyInHold] float NULL DEFAULT 0,
@@ -2023,13 +2023,13 @@ CREATE TABLE [dbo].[TempDSlaveTable] (
     [Discount_Per] float NULL DEFAULT 0,
     [IndexRow] int NULL DEFAULT 0,
     [isFamilyCombo] nvarchar(255) NULL,
-    [Item_Barcode] nvarchar(255) NULL,
+    [Item_Barcode] nvarchar(50) NULL,
     [Item_Cost] float NULL DEFAULT 0,
     [Item_ID] int NULL DEFAULT 0,
     [NumberOfPrint] int NULL DEFAULT 0,
     [OldHoldNumber] int NULL DEFAULT 0,
     [Order_No] int NULL DEFAULT 0,
-    [Price_Type] float NULL DEFAULT 0,
+    [Price_Type] int NULL DEFAULT 0,
     [Ptoducts_Desc] nvarchar(255) NULL,
     [Qty] float NULL DEFAULT 0,
     [QtyInHold] int NULL DEFAULT 0,
@@ -2078,14 +2078,14 @@ CREATE TABLE [dbo].[TempSlaveTable] (
     [Discount_Per] float NULL DEFAULT 0,
     [IndexRow] int NULL DEFAULT 0,
     [isFamilyCombo] nvarchar(255) NULL,
-    [Item_Barcode] nvarchar(255) NULL,
+    [Item_Barcode] nvarchar(50) NULL,
     [Item_Cost] float NULL DEFAULT 0,
     [Item_ID] int NULL DEFAULT 0,
     [N_Set] nvarchar(255) NULL,
     [NumberOfPrint] int NULL DEFAULT 0,
     [OldHoldNumber] int NULL DEFAULT 0,
     [Order_No] int NULL DEFAULT 0,
-    [Price_Type] float NULL DEFAULT 0,
+    [Price_Type] int NULL DEFAULT 0,
     [Ptoducts_Desc] nvarchar(255) NULL,
     [Qty] float NULL DEFAULT 0,
     [QtyInHold] int NULL DEFAULT 0,
@@ -5220,5 +5220,87 @@ BEGIN
         WHERE ID = @ID AND OutLetId = @Outlet_ID AND BranchId = @branch_id;
     ELSE IF @Opr = 3
         DELETE FROM MaintenceCost WHERE ID = @ID AND OutLetId = @Outlet_ID AND BranchId = @branch_id;
+END
+GO
+
+-- Head office: sales received from every outlet (SalesReportMakerDataAcces.DT_TransSale_Server)
+-- and per day for one outlet.
+CREATE PROCEDURE [dbo].[SalesAccounting]
+AS
+BEGIN
+    SELECT Outlet_ID, branch_id, COUNT(DISTINCT receipt_number) AS InvoiceCount, SUM(quantity) AS Qty, SUM(Total_Amount) AS Total_Amount,
+           SUM(Tax) AS Tax, MAX(trans_date) AS LastTransDate
+    FROM Test_SalesView
+    GROUP BY Outlet_ID, branch_id
+    ORDER BY Outlet_ID, branch_id;
+END
+GO
+CREATE PROCEDURE [dbo].[SalesAccountingDetails] @OutLetID nvarchar(255) = NULL
+AS
+BEGIN
+    SELECT Outlet_ID, branch_id, trans_date, COUNT(DISTINCT receipt_number) AS InvoiceCount, SUM(quantity) AS Qty,
+           SUM(Total_Amount) AS Total_Amount, SUM(Tax) AS Tax
+    FROM Test_SalesView
+    WHERE Outlet_ID = @OutLetID
+    GROUP BY Outlet_ID, branch_id, trans_date
+    ORDER BY trans_date;
+END
+GO
+-- Head office: receipt numbers of an outlet missing from the lines it has sent.
+CREATE PROCEDURE [dbo].[SP_ReSequenceInvoiceNotTrans] @OutletID nvarchar(255) = NULL
+AS
+BEGIN
+    DECLARE @Missing TABLE (Inv_No int);
+    DECLARE @No int, @Last int;
+    SELECT @No = MIN(receipt_number), @Last = MAX(receipt_number) FROM Test_SalesView WHERE Outlet_ID = @OutletID;
+    WHILE @No IS NOT NULL AND @No <= @Last
+    BEGIN
+        IF NOT EXISTS (SELECT 1 FROM Test_SalesView WHERE Outlet_ID = @OutletID AND receipt_number = @No)
+            INSERT INTO @Missing (Inv_No) VALUES (@No);
+        SET @No = @No + 1;
+    END
+    SELECT Inv_No FROM @Missing ORDER BY Inv_No;
+END
+GO
+-- Head office: the sales lines an outlet sends (RestDataAcces.AddNew_Test_SalesView passes
+-- Test_Sales_View's rows as a table-valued parameter).
+CREATE TYPE [dbo].[TransFromMassTable] AS TABLE (
+    [id] bigint NULL, [Outlet_ID] nvarchar(255) NULL, [branch_id] nvarchar(255) NULL, [trans_date] nvarchar(10) NULL,
+    [trans_time] nvarchar(8) NULL, [receipt_number] int NULL, [item_code] nvarchar(50) NULL, [Barcode] nvarchar(50) NULL,
+    [item_description] nvarchar(255) NULL, [quantity] float NULL, [unit_price] float NULL, [Total_Amount] float NULL, [Tax] float NULL,
+    [beneficiary_id] nvarchar(50) NULL, [payment_method] nvarchar(50) NULL, [Packaging] nvarchar(255) NULL, [Discount] float NULL
+)
+GO
+CREATE PROCEDURE [dbo].[SP_TransFromMass] @Outlet_ID nvarchar(255) = NULL, @branch_id nvarchar(255) = NULL, @Table [dbo].[TransFromMassTable] READONLY
+AS
+BEGIN
+    INSERT INTO Test_SalesView (id, Outlet_ID, branch_id, trans_date, trans_time, receipt_number, item_code, Barcode, item_description,
+        quantity, unit_price, Total_Amount, Tax, beneficiary_id, payment_method, Packaging, Discount)
+    SELECT t.id, @Outlet_ID, @branch_id, t.trans_date, t.trans_time, t.receipt_number, t.item_code, t.Barcode, t.item_description,
+        t.quantity, t.unit_price, t.Total_Amount, t.Tax, t.beneficiary_id, t.payment_method, t.Packaging, t.Discount
+    FROM @Table t
+    WHERE NOT EXISTS (SELECT 1 FROM Test_SalesView v WHERE v.Outlet_ID = @Outlet_ID AND v.branch_id = @branch_id AND v.id = t.id);
+END
+GO
+-- The notes and coins of the cash count (CurrencyData.CurrencyCategory): one row per ticked
+-- denomination, with its value in the currency's main unit.
+CREATE PROCEDURE [dbo].[sp_CurrenceyCategory]
+    @_100d bit = 0, @_50Dolar bit = 0, @_20Dolar bit = 0, @_10Dolar bit = 0, @_5Dolar bit = 0, @_1Dolar bit = 0,
+    @_50c bit = 0, @_25c bit = 0, @_10c bit = 0, @_5c bit = 0, @_1c bit = 0, @Type int = 0, @CurrencyID int = 0
+AS
+BEGIN
+    DECLARE @Rows TABLE (Category nvarchar(20), CategoryValue float, Qty int, Total float, CurrencyID int);
+    IF @_100d = 1 INSERT INTO @Rows VALUES (N'100', 100, 0, 0, @CurrencyID);
+    IF @_50Dolar = 1 INSERT INTO @Rows VALUES (N'50', 50, 0, 0, @CurrencyID);
+    IF @_20Dolar = 1 INSERT INTO @Rows VALUES (N'20', 20, 0, 0, @CurrencyID);
+    IF @_10Dolar = 1 INSERT INTO @Rows VALUES (N'10', 10, 0, 0, @CurrencyID);
+    IF @_5Dolar = 1 INSERT INTO @Rows VALUES (N'5', 5, 0, 0, @CurrencyID);
+    IF @_1Dolar = 1 INSERT INTO @Rows VALUES (N'1', 1, 0, 0, @CurrencyID);
+    IF @_50c = 1 INSERT INTO @Rows VALUES (N'0.50', 0.5, 0, 0, @CurrencyID);
+    IF @_25c = 1 INSERT INTO @Rows VALUES (N'0.25', 0.25, 0, 0, @CurrencyID);
+    IF @_10c = 1 INSERT INTO @Rows VALUES (N'0.10', 0.1, 0, 0, @CurrencyID);
+    IF @_5c = 1 INSERT INTO @Rows VALUES (N'0.05', 0.05, 0, 0, @CurrencyID);
+    IF @_1c = 1 INSERT INTO @Rows VALUES (N'0.01', 0.01, 0, 0, @CurrencyID);
+    SELECT Category, CategoryValue, Qty, Total, CurrencyID FROM @Rows ORDER BY CategoryValue DESC;
 END
 GO

@@ -222,7 +222,7 @@ public class Session
     {
         var vals = rows.Select(r => r[i]).Where(v => v != null).ToList();
         string d = (decl ?? "").ToLowerInvariant();
-        var m = Regex.Match(d, @"^(\w+)\s*(?:\((\w+)(?:,\s*(\d+))?\))?");
+        var m = Regex.Match(d, @"^(\w+)\s*(?:\((-?\w+)(?:,\s*(\d+))?\))?");
         string b = m.Groups[1].Value;
         bool Ok(Func<object, object> f) { try { foreach (var v in vals) f(v); return true; } catch { return false; } }
         bool Num() => Ok(v => Fn.ToNumber(v));
@@ -244,7 +244,7 @@ public class Session
             case "time" when Ok(v => Fn.ToTime(v)): return new() { Tok = 0x29 };
             case "varbinary" or "binary" or "image" or "timestamp" or "blob": return new() { Tok = 0xA5, Plp = true };
             case "char" or "varchar" or "nchar" or "nvarchar" or "text" or "ntext" or "sysname" or "uniqueidentifier" or "xml":
-                return TdsType.NVarChar(m.Groups[2].Value == "max" || b.EndsWith("text") || b == "xml" || vals.Any(v => Fn.ToStr(v).Length > 4000));
+                return TdsType.NVarChar(m.Groups[2].Value is "max" or "-1" || b.EndsWith("text") || b == "xml" || vals.Any(v => Fn.ToStr(v).Length > 4000));
         }
         if (vals.Count > 0 && vals.All(v => v is long)) return Int();
         if (vals.Count > 0 && vals.All(v => v is long or double)) return new() { Tok = 0x6D, Len = 8 };
@@ -523,7 +523,8 @@ public class Session
         if (c.ComputedColumnExpression != null) return sb + " AS (" + new Tr(this).E(c.ComputedColumnExpression) + ")";
         var type = c.DataType != null ? Tr.TypeText(c.DataType) : "sql_variant";
         if (c.IdentityOptions != null && !alter) return sb + " INTEGER PRIMARY KEY AUTOINCREMENT";
-        sb.Append(' ').Append(type);
+        // SQLite takes only numbers in a type's parentheses: (max) is kept as (-1) and read back as max.
+        sb.Append(' ').Append(type.Replace("(max)", "(-1)"));
         foreach (var k in c.Constraints)
         {
             if (k is NullableConstraintDefinition { Nullable: false } && !alter) sb.Append(" NOT NULL");

@@ -215,7 +215,7 @@ public class Tr
             return $"tsql_udf({Lit(f.FunctionName.Value)}{string.Concat(ps.Select(p => ", " + E(p)))})";
         }
         if (f.CallTarget is ExpressionCallTarget ect && name == "VALUE") return E(ect.Expression);
-        string Part() => Lit(((ColumnReferenceExpression)ps[0]).MultiPartIdentifier.Identifiers[0].Value);
+        string Part() => Lit(ps[0] is IdentifierLiteral il ? il.Value : ((ColumnReferenceExpression)ps[0]).MultiPartIdentifier.Identifiers[0].Value);
         string over = f.OverClause == null ? "" : " OVER (" + (f.OverClause.Partitions.Count > 0 ? "PARTITION BY " + L(f.OverClause.Partitions) + " " : "")
             + (f.OverClause.OrderByClause != null ? "ORDER BY " + L(f.OverClause.OrderByClause.OrderByElements) : "") + ")";
         string args = (f.UniqueRowFilter == UniqueRowFilter.Distinct ? "DISTINCT " : "") + L(ps);
