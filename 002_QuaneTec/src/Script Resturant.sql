@@ -2256,6 +2256,31 @@ CREATE TABLE [dbo].[VisitDay] (
     [Wednesday] nvarchar(255) NULL
 );
 GO
+CREATE TABLE [dbo].[ProdactAlter] (
+    [P_Barcode] nvarchar(50) NULL,
+    [BarcodAlter] nvarchar(50) NULL,
+    [CompID] int NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 0
+);
+GO
+CREATE TABLE [dbo].[TransType] (
+    [Trans_ID] int NULL DEFAULT 0,
+    [Trans_ADesc] nvarchar(255) NULL,
+    [Trans_EDesc] nvarchar(255) NULL
+);
+GO
+CREATE TABLE [dbo].[ProcessingType] (
+    [ID] int NULL DEFAULT 0,
+    [ADesc] nvarchar(255) NULL,
+    [EDesc] nvarchar(255) NULL
+);
+GO
+CREATE TABLE [dbo].[setting] (
+    [ID] int NULL DEFAULT 0,
+    [Description] nvarchar(255) NULL,
+    [Value] nvarchar(255) NULL
+);
+GO
 CREATE TABLE [dbo].[Test_SalesView] (
     [id] bigint NULL DEFAULT 0,
     [Outlet_ID] nvarchar(255) NULL,
@@ -2672,6 +2697,7 @@ INSERT INTO TaxTypes (Tax_ID, Tax_Value, Tax_Desc) VALUES (1, 0, N'No tax');
 INSERT INTO Language (ID, InterfaceLanguage, CompID, BranchID) VALUES (1, 1, 1, 1);
 INSERT INTO PriceType (Price_ID, PriceDecAr, PriceDecEn) VALUES (1, N'سعر 1', N'Price 1'), (2, N'سعر 2', N'Price 2'), (3, N'سعر 3', N'Price 3');
 INSERT INTO PurchaseType (TypeID, PurchaseDescAr, PurchaseDescEn) VALUES (1, N'نقدي', N'Cash'), (2, N'آجل', N'Credit');
+INSERT INTO TransType (Trans_ID, Trans_ADesc, Trans_EDesc) VALUES (1, N'شراء', N'Purchase'), (2, N'مرتجع شراء', N'Purchase return');
 INSERT INTO MasterWS_Type (MasterWS_ID, Desc_Arabic, Desc_English) VALUES (1, N'تالف', N'Wasted'), (2, N'عينة', N'Sample');
 GO
 
