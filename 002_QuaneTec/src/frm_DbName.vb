@@ -187,7 +187,7 @@ Public Class frm_DbName
                 File.Delete(fileName)
             End If
 
-            Dim myCs = "Data Source=" & ServerName & ";User Id=" + "sa" + ";Password=" & ServerPWD & ";Asynchronous Processing=true;Connect Timeout=45;Initial Catalog=" & DBName & ";"
+            Dim myCs = "Data Source=" & ServerName & ";User Id=" + "sa" + ";Password=" & ServerPWD & ";Connect Timeout=45;Initial Catalog=" & DBName & ";"
             My.Computer.FileSystem.WriteAllText(Directory.GetCurrentDirectory() & "\Cs.txt", POSBuissnes.CSModule.get_EncrptMyCs(myCs), True) 'here we are writing the text to file
 
         Catch ex As Exception

@@ -591,7 +591,7 @@ Public Class BranchsData
     Public Shared Function CreateDB(ByVal ServerName As String, ByVal ServerPWD As String, ByVal DBName As String) As Integer
         ' Connects to master, because the new database does not exist yet and cannot be the
         ' initial catalog.
-        Dim ConnString As String = "Data Source=" + ServerName + ";User Id=sa;Password=" + ServerPWD + ";Asynchronous Processing=true;Connect Timeout=45;Initial Catalog=master;"
+        Dim ConnString As String = "Data Source=" + ServerName + ";User Id=sa;Password=" + ServerPWD + ";Connect Timeout=45;Initial Catalog=master;"
 
         Dim OidDbID As Integer = 1
         Dim dbnamestr As String
@@ -627,7 +627,7 @@ Public Class BranchsData
     End Function
     Public Shared Function ExecuteQuery(ByVal ServerName As String, ByVal ServerPWD As String, ByVal DBName As String, ByVal filePath As String) As Boolean
         ' The initial catalog is the target database, so every batch in the script runs inside it.
-        Dim connectionString As String = "Data Source=" + ServerName + ";User Id=sa;Password=" + ServerPWD + ";Asynchronous Processing=true;Connect Timeout=45;Initial Catalog=" + DBName + ";"
+        Dim connectionString As String = "Data Source=" + ServerName + ";User Id=sa;Password=" + ServerPWD + ";Connect Timeout=45;Initial Catalog=" + DBName + ";"
         Dim success As Boolean = True ' Flag to indicate overall success
 
         Try
