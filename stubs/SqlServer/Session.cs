@@ -458,6 +458,7 @@ public class Session
                     break;
                 }
             case DropViewStatement dvs: foreach (var o in dvs.Objects) Sql($"DROP VIEW IF EXISTS {Tr.Q(o.BaseIdentifier.Value)}"); break;
+            case CreateTypeTableStatement ctt: StoreObject(ctt, ctt.Name.BaseIdentifier.Value); break;
             case ProcedureStatementBodyBase pb: StoreObject(pb, pb is ProcedureStatementBody p0 ? p0.ProcedureReference.Name.BaseIdentifier.Value : ((FunctionStatementBody)pb).Name.BaseIdentifier.Value); break;
             case DropObjectsStatement dob:
                 foreach (var o in dob.Objects)
@@ -467,7 +468,7 @@ public class Session
                     Sql($"DELETE FROM __objects WHERE name = {Tr.Lit(n)}");
                 }
                 break;
-            case CreateTypeTableStatement or CreateTriggerStatement or AlterTriggerStatement or DropTriggerStatement or EnableDisableTriggerStatement: Console.WriteLine(st.GetType().Name + " ignored"); break;
+            case CreateTriggerStatement or AlterTriggerStatement or DropTriggerStatement or EnableDisableTriggerStatement: Console.WriteLine(st.GetType().Name + " ignored"); break;
             default: throw new SqlError(40000, $"The SQL Server stand-in does not run {st.GetType().Name}.");
         }
         return Flow.Next;
@@ -630,12 +631,12 @@ public class Session
             if (!(k.IsPrimaryKey && ident)) parts.Add((k.IsPrimaryKey ? "PRIMARY KEY (" : "UNIQUE (") + string.Join(", ", k.Columns.Select(x => Tr.Q(x.Column.MultiPartIdentifier.Identifiers.Last().Value))) + ")");
         return $"CREATE {(temp ? "TEMP " : "")}TABLE {Tr.Q(name)} ({string.Join(", ", parts)})";
     }
-    void StoreObject(ProcedureStatementBodyBase b, string name)
+    void StoreObject(TSqlStatement b, string name)
     {
         var text = string.Concat(Enumerable.Range(b.FirstTokenIndex, b.LastTokenIndex - b.FirstTokenIndex + 1).Select(i => b.ScriptTokenStream[i].Text));
         text = Regex.Replace(text, @"^\s*(create\s+or\s+alter|alter)\b", "CREATE", RegexOptions.IgnoreCase);
-        string type = b is ProcedureStatementBody ? "P" : ((FunctionStatementBody)b).ReturnType switch { SelectFunctionReturnType => "IF", TableValuedFunctionReturnType => "TF", _ => "FN" };
-        bool create = b is CreateProcedureStatement or CreateFunctionStatement;
+        string type = b is CreateTypeTableStatement ? "TT" : b is ProcedureStatementBody ? "P" : ((FunctionStatementBody)b).ReturnType switch { SelectFunctionReturnType => "IF", TableValuedFunctionReturnType => "TF", _ => "FN" };
+        bool create = b is CreateProcedureStatement or CreateFunctionStatement or CreateTypeTableStatement;
         if (create && ObjDef(name) != null) throw new SqlError(2714, $"There is already an object named '{name}' in the database.");
         Sql($"INSERT OR REPLACE INTO __objects(name, type, definition) VALUES ({Tr.Lit(name)}, '{type}', {Tr.Lit(text)})");
     }
@@ -651,7 +652,19 @@ public class Session
             if (a < 0 && k < args.Count && args[k].name == null) a = k;
             object v = a >= 0 ? args[a].val : p.Value != null ? Eval(p.Value) : throw new SqlError(201, $"Procedure or function expects parameter '{pn}', which was not supplied.");
             frame.Vars[pn] = (Tr.TypeText(p.DataType), null);
-            SetVar(pn, v);
+            if (v is List<object[]> rows) TableParam(pn, Tr.TypeText(p.DataType), rows); else SetVar(pn, v);
+        }
+    }
+    void TableParam(string name, string type, List<object[]> rows)
+    {
+        var def = Parsed<CreateTypeTableStatement>(ObjDef(type.Split('.').Last(), "TT") ?? throw new SqlError(2715, $"Column, parameter, or variable #1: Cannot find data type {type}."));
+        Sql($"DROP TABLE IF EXISTS temp.{Tr.Q(name)}"); Sql(CreateTable(name, def.Definition, true));
+        foreach (var row in rows)
+        {
+            using var c = Conn.CreateCommand();
+            c.CommandText = $"INSERT INTO {Tr.Q(name)} VALUES ({string.Join(", ", row.Select((_, i) => "$p" + i))})";
+            for (int i = 0; i < row.Length; i++) c.Parameters.AddWithValue("$p" + i, row[i] ?? DBNull.Value);
+            c.ExecuteNonQuery();
         }
     }
     public int RunProc(string name, List<(string name, object val, bool output)> args, Dictionary<string, object> outs)

@@ -52,6 +52,7 @@ public static class Program
 public class TdsType
 {
     public byte Tok; public int Len; public byte Prec, Scale; public bool Plp;
+    public List<TdsType> Cols; public string TypeName;
     public static readonly byte[] Collation = { 0x09, 0x04, 0xD0, 0x00, 0x34 };
     public static TdsType NVarChar(bool max) => new() { Tok = 0xE7, Len = max ? 0xFFFF : 8000, Plp = max };
     public string SqlName => Tok switch
@@ -144,6 +145,15 @@ public class TdsType
             case 0xE7: case 0xEF: case 0xA7: case 0xAF: t.Len = r.ReadUInt16(); r.ReadBytes(5); t.Plp = t.Len == 0xFFFF; break;
             case 0x22: t.Len = r.ReadInt32(); break;
             case 0x23: case 0x63: t.Len = r.ReadInt32(); r.ReadBytes(5); break;
+            case 0xF3: // table-valued parameter: type name, column metadata, optional ordering tokens
+                {
+                    string B() => Encoding.Unicode.GetString(r.ReadBytes(r.ReadByte() * 2));
+                    B(); B(); t.TypeName = B(); t.Cols = new();
+                    int n = r.ReadUInt16();
+                    for (int i = 0; n != 0xFFFF && i < n; i++) { r.ReadUInt32(); r.ReadUInt16(); t.Cols.Add(ReadInfo(r)); B(); }
+                    for (byte k = r.ReadByte(); k != 0; k = r.ReadByte()) { int c = r.ReadUInt16(); r.ReadBytes(c * (k == 0x10 ? 3 : 2)); }
+                    break;
+                }
             case 0xF1: if (r.ReadByte() != 0) { r.ReadBytes(r.ReadByte()); r.ReadBytes(r.ReadByte() * 2); r.ReadBytes(r.ReadUInt16() * 2); } t.Plp = true; break;
             default: throw new NotSupportedException($"TDS type 0x{t.Tok:X2}");
         }
@@ -152,6 +162,12 @@ public class TdsType
     /// <summary>Reads an RPC parameter's value as a .NET value (dates as canonical strings).</summary>
     public object ReadValue(BinaryReader r)
     {
+        if (Tok == 0xF3)
+        {
+            var rows = new List<object[]>();
+            while (r.ReadByte() == 1) rows.Add(Cols.Select(c => c.ReadValue(r)).ToArray());
+            return rows;
+        }
         bool fixedLen = Tok is 0x38 or 0x7F or 0x30 or 0x34 or 0x32 or 0x3E or 0x3B or 0x3D or 0x3A or 0x3C or 0x7A or 0x1F;
         byte[] b;
         if (Plp) b = ReadPlp(r);
