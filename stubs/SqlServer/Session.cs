@@ -648,7 +648,7 @@ public class Session
         for (int k = 0; k < ps.Count; k++)
         {
             var p = ps[k]; var pn = p.VariableName.Value;
-            var a = args.FindIndex(x => x.name != null && x.name.Equals(pn, StringComparison.OrdinalIgnoreCase));
+            var a = args.FindIndex(x => x.name != null && x.name.TrimStart('@').Equals(pn.TrimStart('@'), StringComparison.OrdinalIgnoreCase));
             if (a < 0 && k < args.Count && args[k].name == null) a = k;
             object v = a >= 0 ? args[a].val : p.Value != null ? Eval(p.Value) : throw new SqlError(201, $"Procedure or function expects parameter '{pn}', which was not supplied.");
             frame.Vars[pn] = (Tr.TypeText(p.DataType), null);
@@ -825,7 +825,7 @@ public class Session
             int ret = SystemProc(name, args, outs) ?? RunProc(name, args, outs);
             T.ReturnStatus(ret);
             for (int i = 0; i < args.Count; i++)
-                if (args[i].output) T.ReturnValue(i, args[i].name, types[i], outs.TryGetValue(args[i].name ?? "", out var v) ? v : args[i].val);
+                if (args[i].output) T.ReturnValue(i, args[i].name, types[i], outs.TryGetValue("@" + (args[i].name ?? "").TrimStart('@'), out var v) ? v : args[i].val);
             T.Done(0xFE, (ushort)(s.Position < s.Length ? 1 : 0), 0xE0, 0);
         }
     }
