@@ -186,7 +186,7 @@ public class Session
     {
         try
         {
-            if (write && !InTran && Writers.TryGetValue(Key, out var o) && o != this)
+            if (write && !InTran && !sql.Contains("\"#") && !sql.Contains("\"@") && Writers.TryGetValue(Key, out var o) && o != this)
                 lock (o.Gate) { using var oc = Cmd(sql, tr, o.Conn); return oc.ExecuteNonQuery(); }
             using var c = Cmd(sql, tr); return c.ExecuteNonQuery();
         }
