@@ -55,6 +55,7 @@ public static class Fn
         switch (v)
         {
             case DateTime dt: return dt;
+            case string e when e.Trim() == "": return new DateTime(1900, 1, 1);
             case string s when TryDate(s, style, out var d): return d;
             case long or double or int: return new DateTime(1900, 1, 1).AddDays(Convert.ToDouble(v));
             default: throw new SqlError(241, $"Conversion failed when converting date and/or time from character string.");
