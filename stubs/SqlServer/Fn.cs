@@ -200,6 +200,8 @@ public static class Fn
     public static void Register(SqliteConnection c, Func<string, DateTime> now)
     {
         c.CreateFunction("tsql_add", (object a, object b) => Add(a, b), true);
+        c.CreateFunction("tsql_sub", (object a, object b) => a is string s && DateRx.IsMatch(s) && b is not string ? Add(a, -Convert.ToDouble(ToNumber(b))) : a == null || b == null ? null
+            : ToNumber(a) is long x && ToNumber(b) is long y ? x - y : (object)(Convert.ToDouble(ToNumber(a)) - Convert.ToDouble(ToNumber(b))), true);
         c.CreateFunction("tsql_cmp", (object a, object b) => Cmp(a, b), true);
         c.CreateFunction("tsql_convert", (string t, object v, object s) => Conv(t, v, s == null ? -1 : Convert.ToInt32(ToNumber(s))), true);
         c.CreateFunction("tsql_tryconvert", (string t, object v, object s) => Conv(t, v, s == null ? -1 : Convert.ToInt32(ToNumber(s)), true), true);

@@ -165,7 +165,7 @@ public class Tr
                 string x = E(b.FirstExpression), y = E(b.SecondExpression);
                 return b.BinaryExpressionType switch
                 {
-                    BinaryExpressionType.Add => $"tsql_add({x}, {y})", BinaryExpressionType.Subtract => $"({x} - {y})", BinaryExpressionType.Multiply => $"({x} * {y})",
+                    BinaryExpressionType.Add => $"tsql_add({x}, {y})", BinaryExpressionType.Subtract => $"tsql_sub({x}, {y})", BinaryExpressionType.Multiply => $"({x} * {y})",
                     BinaryExpressionType.Divide => $"({x} / {y})", BinaryExpressionType.Modulo => $"({x} % {y})", BinaryExpressionType.BitwiseAnd => $"({x} & {y})",
                     BinaryExpressionType.BitwiseOr => $"({x} | {y})", _ => $"(({x} | {y}) - ({x} & {y}))"
                 };
