@@ -363,7 +363,7 @@ public class Session
                 break;
             case DeclareTableVariableStatement dt:
                 Sql($"DROP TABLE IF EXISTS temp.{Tr.Q(dt.Body.VariableName.Value)}");
-                Sql(CreateTable(dt.Body.VariableName.Value, dt.Body.Definition, true)); break;
+                Sql(CreateTable(dt.Body.VariableName.Value, dt.Body.Definition, true)); colCache.Remove(dt.Body.VariableName.Value); break;
             case SetVariableStatement sv:
                 {
                     object v = Eval(sv.Expression);
@@ -658,7 +658,7 @@ public class Session
     void TableParam(string name, string type, List<object[]> rows)
     {
         var def = Parsed<CreateTypeTableStatement>(ObjDef(type.Split('.').Last(), "TT") ?? throw new SqlError(2715, $"Column, parameter, or variable #1: Cannot find data type {type}."));
-        Sql($"DROP TABLE IF EXISTS temp.{Tr.Q(name)}"); Sql(CreateTable(name, def.Definition, true));
+        Sql($"DROP TABLE IF EXISTS temp.{Tr.Q(name)}"); Sql(CreateTable(name, def.Definition, true)); colCache.Remove(name);
         foreach (var row in rows)
         {
             using var c = Conn.CreateCommand();
