@@ -298,6 +298,7 @@ public class Session
             case ColumnReferenceExpression c when c.ColumnType == ColumnType.Regular: return ColType(c.MultiPartIdentifier.Identifiers, q);
             case StringLiteral: return "nvarchar";
             case IntegerLiteral: return "int";
+            case VariableReference v: return frame.Vars.TryGetValue(v.Name, out var vv) ? vv.type : null;
             case NumericLiteral n: return $"decimal(38,{(n.Value.Contains('.') ? n.Value.Length - n.Value.IndexOf('.') - 1 : 0)})";
             case CoalesceExpression co: return co.Expressions.Select(H).FirstOrDefault(t => t != null);
             case SearchedCaseExpression sc: return sc.WhenClauses.Select(w => H(w.ThenExpression)).FirstOrDefault(t => t != null) ?? H(sc.ElseExpression);
@@ -323,7 +324,7 @@ public class Session
                     case "AVG": return H(ps[0]) is string a && (Dec(a) || Flt(a)) ? a : null;
                     case "MIN" or "MAX" or "ABS" or "ROUND" or "FLOOR" or "CEILING" or "ISNULL": return ps.Count > 0 ? H(ps[0]) ?? (ps.Count > 1 ? H(ps[1]) : null) : null;
                 }
-                return null;
+                return ObjDef(f.FunctionName.Value, "FN") is string fd ? Tr.TypeText(((ScalarFunctionReturnType)Parsed<FunctionStatementBody>(fd).ReturnType).DataType) : null;
             default: return null;
         }
     }
@@ -332,9 +333,10 @@ public class Session
         string col = ids[^1].Value, qual = ids.Count > 1 ? ids[^2].Value : null;
         foreach (var t in q?.FromClause?.TableReferences.SelectMany(Flat) ?? Enumerable.Empty<TableReference>())
         {
-            var alias = (t as TableReferenceWithAlias)?.Alias?.Value ?? (t as NamedTableReference)?.SchemaObject.BaseIdentifier.Value;
+            var alias = (t as TableReferenceWithAlias)?.Alias?.Value ?? (t as NamedTableReference)?.SchemaObject.BaseIdentifier.Value ?? (t as VariableTableReference)?.Variable.Name;
             if (qual != null && !qual.Equals(alias, StringComparison.OrdinalIgnoreCase)) continue;
-            if (t is NamedTableReference n && Columns(n.SchemaObject.BaseIdentifier.Value).FirstOrDefault(c => c.name.Equals(col, StringComparison.OrdinalIgnoreCase)) is { name: not null } hit) return hit.type;
+            var tn = t is NamedTableReference nt ? nt.SchemaObject.BaseIdentifier.Value : (t as VariableTableReference)?.Variable.Name;
+            if (tn != null && Columns(tn).FirstOrDefault(c => c.name.Equals(col, StringComparison.OrdinalIgnoreCase)) is { name: not null } hit) return hit.type;
             if (t is QueryDerivedTable { QueryExpression: QuerySpecification inner } && inner.SelectElements.OfType<SelectScalarExpression>().FirstOrDefault(e => Tr.ColName(e)?.Equals(col, StringComparison.OrdinalIgnoreCase) == true) is SelectScalarExpression se)
                 return Hint(se.Expression, inner);
         }
