@@ -512,7 +512,7 @@ public class Session
         if (spec != null && spec.SelectElements.All(e => e is SelectScalarExpression) && spec.SelectElements.Count == names.Length)
         {
             names = spec.SelectElements.Select(Tr.ColName).ToArray();
-            hints = spec.SelectElements.Select(e => Hint(((SelectScalarExpression)e).Expression, spec)).ToArray();
+            hints = spec.SelectElements.Select(e => { try { return Hint(((SelectScalarExpression)e).Expression, spec); } catch (Exception) { return null; } }).ToArray();
         }
         SendRows(rs, names, decl, hints);
     }
