@@ -55,6 +55,7 @@ public static class Fn
         switch (v)
         {
             case DateTime dt: return dt;
+            case string e when e.Trim() == "": return new DateTime(1900, 1, 1);
             case string s when TryDate(s, style, out var d): return d;
             case long or double or int: return new DateTime(1900, 1, 1).AddDays(Convert.ToDouble(v));
             default: throw new SqlError(241, $"Conversion failed when converting date and/or time from character string.");
@@ -139,6 +140,7 @@ public static class Fn
         }
         if (a is string || b is string)
         {
+            if (bool.TryParse(a as string ?? b as string, out var bv) && (a is long || b is long)) return (a as long? ?? (bv ? 1L : 0L)).CompareTo(b as long? ?? (bv ? 1L : 0L));
             var s = (a as string ?? b as string);
             if (DateRx.IsMatch(s) || TryDate(s, 0, out _) && !double.TryParse(s, NumberStyles.Float, Inv, out _)) return ToDate(a).CompareTo(ToDate(b));
         }
@@ -198,6 +200,8 @@ public static class Fn
     public static void Register(SqliteConnection c, Func<string, DateTime> now)
     {
         c.CreateFunction("tsql_add", (object a, object b) => Add(a, b), true);
+        c.CreateFunction("tsql_sub", (object a, object b) => a is string s && DateRx.IsMatch(s) && b is not string ? Add(a, -Convert.ToDouble(ToNumber(b))) : a == null || b == null ? null
+            : ToNumber(a) is long x && ToNumber(b) is long y ? x - y : (object)(Convert.ToDouble(ToNumber(a)) - Convert.ToDouble(ToNumber(b))), true);
         c.CreateFunction("tsql_cmp", (object a, object b) => Cmp(a, b), true);
         c.CreateFunction("tsql_convert", (string t, object v, object s) => Conv(t, v, s == null ? -1 : Convert.ToInt32(ToNumber(s))), true);
         c.CreateFunction("tsql_tryconvert", (string t, object v, object s) => Conv(t, v, s == null ? -1 : Convert.ToInt32(ToNumber(s)), true), true);
