@@ -781,7 +781,7 @@ CREATE TABLE [dbo].[Hold_Table] (
     [Cust_CarNumber] nvarchar(50) NULL,
     [CustomerID] int NULL DEFAULT 0,
     [Hold_Number] int NULL DEFAULT 0,
-    [Hold_Status] int NULL DEFAULT 0,
+    [Hold_Status] bit NULL DEFAULT 0,
     [HoldTime] datetime NULL,
     [PointNo] int NULL DEFAULT 0,
     [SortedNo] int NULL DEFAULT 0,
@@ -1034,7 +1034,16 @@ CREATE TABLE [dbo].[MixPayments] (
     [BranchID] int NULL DEFAULT 0,
     [CompID] int NULL DEFAULT 0,
     [Inv_No] int NULL DEFAULT 0,
-    [PayID] int NULL DEFAULT 0
+    [PayID] int NULL DEFAULT 0,
+    [Cash_Value] float NULL DEFAULT 0,
+    [Visa_Value] float NULL DEFAULT 0,
+    [Master_Value] float NULL DEFAULT 0,
+    [Cheque_Value] float NULL DEFAULT 0,
+    [Credit_Value] float NULL DEFAULT 0,
+    [Gift_Voucher_Value] float NULL DEFAULT 0,
+    [AmericanExpress_value] float NULL DEFAULT 0,
+    [DiscoverdCard] float NULL DEFAULT 0,
+    [FoodStamp] float NULL DEFAULT 0
 );
 GO
 CREATE TABLE [dbo].[MultiStoreQuantity] (
@@ -1172,9 +1181,7 @@ GO
 CREATE TABLE [dbo].[PaymentsTypes] (
     [ADesc] nvarchar(255) NULL,
     [EDesc] nvarchar(255) NULL,
-    [Pymnt_Type_ID] int NULL DEFAULT 0,
-    [CompID] int NULL DEFAULT 0,
-    [BranchID] int NULL DEFAULT 0
+    [Pymnt_Type_ID] int NULL DEFAULT 0
 );
 GO
 CREATE TABLE [dbo].[PaymentTaxFree] (
@@ -1873,9 +1880,7 @@ CREATE TABLE [dbo].[Tax] (
     [Tax_ID] int NULL DEFAULT 0,
     [Tax_Value] float NULL DEFAULT 0,
     [TaxARDesc] nvarchar(255) NULL,
-    [TAXEnDesc] nvarchar(255) NULL,
-    [CompID] int NULL DEFAULT 0,
-    [BranchID] int NULL DEFAULT 0
+    [TAXEnDesc] nvarchar(255) NULL
 );
 GO
 CREATE TABLE [dbo].[TaxTypes] (
@@ -2140,9 +2145,7 @@ GO
 CREATE TABLE [dbo].[Units] (
     [Unit_ADesc] nvarchar(255) NULL,
     [Unit_EDesc] nvarchar(255) NULL,
-    [Unit_ID] int NULL DEFAULT 0,
-    [CompID] int NULL DEFAULT 0,
-    [BranchID] int NULL DEFAULT 0
+    [Unit_ID] int NULL DEFAULT 0
 );
 GO
 CREATE TABLE [dbo].[UserGroups] (
@@ -2224,7 +2227,6 @@ CREATE TABLE [dbo].[UserPremissions] (
 GO
 CREATE TABLE [dbo].[Users] (
     [Address] nvarchar(255) NULL,
-    [AllowOpenCash] nvarchar(50) NULL,
     [BranchID] int NULL DEFAULT 0,
     [CompID] int NULL DEFAULT 0,
     [Email_Address] nvarchar(255) NULL,
@@ -2672,11 +2674,11 @@ BEGIN
     VALUES (1, @i, N'Setting ' + CAST(@i AS nvarchar(10)), N'0', NULL, 1, 1);
     SET @i = @i + 1;
 END
-INSERT INTO PaymentsTypes (Pymnt_Type_ID, ADesc, EDesc, CompID, BranchID) VALUES
- (1, N'نقدي', N'Cash', 1, 1), (2, N'نقدي 2', N'Cash 2', 1, 1), (3, N'فيزا', N'Visa', 1, 1), (4, N'ماستر', N'Master', 1, 1),
- (5, N'شيك', N'Cheque', 1, 1), (6, N'قسيمة هدية', N'Gift', 1, 1), (7, N'آجل', N'Credit', 1, 1), (8, N'متعدد', N'Multi', 1, 1),
- (9, N'معفى من الضريبة', N'Tax Free', 1, 1), (10, N'أمريكان إكسبريس', N'American Express', 1, 1), (11, N'قسائم الغذاء', N'Food Stamp', 1, 1),
- (12, N'ديسكفر', N'Discover Card', 1, 1), (13, N'نقاط', N'Points', 1, 1);
+INSERT INTO PaymentsTypes (Pymnt_Type_ID, ADesc, EDesc) VALUES
+ (1, N'نقدي', N'Cash'), (2, N'نقدي 2', N'Cash 2'), (3, N'فيزا', N'Visa'), (4, N'ماستر', N'Master'),
+ (5, N'شيك', N'Cheque'), (6, N'قسيمة هدية', N'Gift'), (7, N'آجل', N'Credit'), (8, N'متعدد', N'Multi'),
+ (9, N'معفى من الضريبة', N'Tax Free'), (10, N'أمريكان إكسبريس', N'American Express'), (11, N'قسائم الغذاء', N'Food Stamp'),
+ (12, N'ديسكفر', N'Discover Card'), (13, N'نقاط', N'Points');
 INSERT INTO OrderType (No, ADesc, EDesc) VALUES (1, N'سفري', N'Takeaway'), (2, N'طلب من السيارة', N'Drive Thru'), (3, N'توصيل', N'Delivery'), (4, N'طلب إلكتروني', N'API');
 INSERT INTO UserGroups (UserGroup_ID, UserGroup_ADesc, UserGroup_EDesc, CompID, BranchID) VALUES (1, N'مدير', N'Admin', 1, 1), (2, N'كاشير', N'Cashier', 1, 1);
 INSERT INTO Users (Users_ID, User_Login_Name, User_Full_Name, User_Pw, User_Group_No, User_Status, Language_ID, CompID, BranchID)
@@ -2691,8 +2693,8 @@ INSERT INTO Customers (Cust_ID, Cust_Name, Cust_Grp_No, Cust_Status_No, CompID, 
 INSERT INTO CustomersGroups (Cust_Group_ID, Cust_Group_Name, Cust_Group_NameEng, Cust_Group_Status, Cust_Group_Discount, CompID, BranchID) VALUES (1, N'عام', N'General', 1, 0, 1, 1);
 INSERT INTO CustomersGroups_Status (CustGrp_Status_ID, CustGrp_Status_Desc, CompID, BranchID) VALUES (1, N'Active', 1, 1), (2, N'Inactive', 1, 1);
 INSERT INTO Stores (Store_ID, Store_AName, Store_EName, SalesStore, PurchasesStore, BranchNo, BranchID, CompID) VALUES (1, N'المخزن الرئيسي', N'Main store', 1, 1, 1, 1, 1);
-INSERT INTO Units (Unit_ID, Unit_ADesc, Unit_EDesc, CompID, BranchID) VALUES (1, N'حبة', N'Piece', 1, 1);
-INSERT INTO Tax (Tax_ID, TaxARDesc, TAXEnDesc, Tax_Value, NORSANIAActive, CompID, BranchID) VALUES (1, N'بدون ضريبة', N'No tax', 0, 1, 1, 1);
+INSERT INTO Units (Unit_ID, Unit_ADesc, Unit_EDesc) VALUES (1, N'حبة', N'Piece');
+INSERT INTO Tax (Tax_ID, TaxARDesc, TAXEnDesc, Tax_Value, NORSANIAActive) VALUES (1, N'بدون ضريبة', N'No tax', 0, 1);
 INSERT INTO TaxTypes (Tax_ID, Tax_Value, Tax_Desc) VALUES (1, 0, N'No tax');
 INSERT INTO Language (ID, InterfaceLanguage, CompID, BranchID) VALUES (1, 1, 1, 1);
 INSERT INTO PriceType (Price_ID, PriceDecAr, PriceDecEn) VALUES (1, N'سعر 1', N'Price 1'), (2, N'سعر 2', N'Price 2'), (3, N'سعر 3', N'Price 3');
@@ -5328,5 +5330,53 @@ BEGIN
     IF @_5c = 1 INSERT INTO @Rows VALUES (N'0.05', 0.05, 0, 0, @CurrencyID);
     IF @_1c = 1 INSERT INTO @Rows VALUES (N'0.01', 0.01, 0, 0, @CurrencyID);
     SELECT Category, CategoryValue, Qty, Total, CurrencyID FROM @Rows ORDER BY CategoryValue DESC;
+END
+GO
+-- Sales per item and per tax rate when the report is not grouped by average
+-- (SalesReportMakerDataAcces.25: the other branch of ChkGroupSales).
+CREATE PROCEDURE [dbo].[SP_Select_TotalSales]
+    @StartDate datetime = NULL, @EndDate datetime = NULL, @BranchNo int = -1, @Tax_Per float = -1, @SubCate int = -1
+AS
+BEGIN
+    SELECT s.Item_Barcode, MAX(s.Ptoducts_Desc) AS Ptoducts_Desc, SUM(s.Qty) AS Qty,
+           SUM(s.Qty * s.Sell_Price * (1 - ISNULL(s.Discount_Per, 0))) AS Total,
+           SUM(s.Qty * s.Sell_Price * (1 - ISNULL(s.Discount_Per, 0)) / (1 + ISNULL(s.Tax_Per, 0))) AS TotalWithoutTax
+    FROM MasterInvoice m INNER JOIN SlaveInv s ON s.Inv_No = m.Invoice_No AND s.POSNo = m.point_No AND s.BranchNo = m.Branch_No
+    WHERE m.Sell_Time BETWEEN @StartDate AND @EndDate AND (ISNULL(@BranchNo, -1) = -1 OR m.Branch_No = @BranchNo)
+      AND (ISNULL(@Tax_Per, -1) = -1 OR s.Tax_Per = @Tax_Per) AND (ISNULL(@SubCate, -1) = -1 OR s.Sub_Cat_ID = @SubCate)
+    GROUP BY s.Item_Barcode
+    ORDER BY s.Item_Barcode;
+END
+GO
+CREATE PROCEDURE [dbo].[SP_Select_TotalSalesSummary]
+    @StartDate datetime = NULL, @EndDate datetime = NULL, @BranchNo int = -1, @Tax_Per float = -1, @SubCate int = -1
+AS
+BEGIN
+    SELECT ISNULL(s.Tax_Per, 0) AS Tax_Per, SUM(s.Qty) AS Qty,
+           SUM(s.Qty * s.Sell_Price * (1 - ISNULL(s.Discount_Per, 0))) AS Total,
+           SUM(s.Qty * s.Sell_Price * (1 - ISNULL(s.Discount_Per, 0)) / (1 + ISNULL(s.Tax_Per, 0))) AS TotalWithoutTax
+    FROM MasterInvoice m INNER JOIN SlaveInv s ON s.Inv_No = m.Invoice_No AND s.POSNo = m.point_No AND s.BranchNo = m.Branch_No
+    WHERE m.Sell_Time BETWEEN @StartDate AND @EndDate AND (ISNULL(@BranchNo, -1) = -1 OR m.Branch_No = @BranchNo)
+      AND (ISNULL(@Tax_Per, -1) = -1 OR s.Tax_Per = @Tax_Per) AND (ISNULL(@SubCate, -1) = -1 OR s.Sub_Cat_ID = @SubCate)
+    GROUP BY ISNULL(s.Tax_Per, 0)
+    ORDER BY ISNULL(s.Tax_Per, 0);
+END
+GO
+-- Supplier prices of an item over every store (ProductData.GetSuppliersCompare when the store
+-- given is not one of the branch's stores).
+CREATE PROCEDURE [dbo].[SP_GetSuppliersCompare2]
+    @ItemNo nvarchar(50) = NULL, @FromDate datetime = NULL, @ToDate datetime = NULL, @StoreNo int = NULL, @WithTax int = 0, @BranchID int = NULL, @CompID int = NULL
+AS
+BEGIN
+    EXEC SP_GetSuppliersCompare @ItemNo, @FromDate, @ToDate, 0, @WithTax, @BranchID, @CompID;
+END
+GO
+-- Flavours of one product layer (Flavors.PublicFlavors_Delete passes the where text).
+CREATE PROCEDURE [dbo].[sp_PublicFlavors_Delete] @MyWhere nvarchar(max) = NULL
+AS
+BEGIN
+    DECLARE @Sql nvarchar(max);
+    SET @Sql = N'DELETE FROM Flavors ' + ISNULL(@MyWhere, N'');
+    EXEC (@Sql);
 END
 GO
