@@ -708,7 +708,7 @@ Public Class BranchsData
     Public Shared Function UpdateBranchsIP(ByVal IPServer As String, ByVal DbNameServer As String, ByVal NewPublicIP As String, ByVal CompID As Integer, ByVal LocalBranchID As Integer, ByVal PwdServer As String) As Boolean
         IPServer = "devserver.example\sqlexpress"
         ' Update establishment IP at server
-        Dim ServerObject As New SqlConnection("data Source=" + IPServer + ";User Id=sa;Password=" + PwdServer + " ;Asynchronous Processing=True;Connect Timeout=45;Initial Catalog=" + DbNameServer + ";")
+        Dim ServerObject As New SqlConnection("data Source=" + IPServer + ";User Id=sa;Password=" + PwdServer + " ;Connect Timeout=45;Initial Catalog=" + DbNameServer + ";")
         Dim ServerCommand As New SqlCommand
 
         ServerCommand.Connection = ServerObject
@@ -727,7 +727,7 @@ Public Class BranchsData
 
             ' Register the branch as a linked server
             Try
-                Using rSrver As New SqlConnection("data Source=" + IPServer + ";User Id=sa;Password=" + PwdServer + " ;Asynchronous Processing=True;Connect Timeout=45;Initial Catalog=" + DbNameServer + ";")
+                Using rSrver As New SqlConnection("data Source=" + IPServer + ";User Id=sa;Password=" + PwdServer + " ;Connect Timeout=45;Initial Catalog=" + DbNameServer + ";")
                     rSrver.Open()
                     ' Registers NewPublicIP as a linked server that logs in as sa with PwdServer.
                     ' The two procedures run as one batch on a new connection.

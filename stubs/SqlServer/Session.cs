@@ -19,15 +19,27 @@ public class Session
     enum Flow { Next, Break, Continue, Return }
     static readonly ConcurrentDictionary<int, Session> All = new();
     static readonly ConcurrentDictionary<string, TSqlFragment> ParseCache = new();
+    // The session whose open transaction holds a database's write lock: SQLite has one writer per file, so a
+    // plain write of another session runs inside that transaction rather than wait for it (SQL Server locks rows).
+    static readonly ConcurrentDictionary<string, Session> Writers = new();
+    public readonly object Gate = new();
+    string Key => DbFile(Db).ToLowerInvariant();
+    void Unown() { if (Db != null && Writers.TryGetValue(Key, out var o) && o == this) Writers.TryRemove(Key, out _); }
     readonly TdsConnection T;
     public string Db, LoginDb; public SqliteConnection Conn; public int Spid;
     Frame frame = new();
-    bool noCount; int tranCount; long tranId; public long RowCount; public SqlError LastError;
+    bool noCount; int tranCount, tryDepth; long tranId; public long RowCount; public SqlError LastError;
     readonly HashSet<string> attached = new(StringComparer.OrdinalIgnoreCase);
     readonly Dictionary<string, List<(string name, string type, bool ident)>> colCache = new(StringComparer.OrdinalIgnoreCase);
 
     public Session(TdsConnection t) { T = t; Spid = Interlocked.Increment(ref Program.NextSpid); All[Spid] = this; }
-    public void Close() { All.TryRemove(Spid, out _); Conn?.Dispose(); }
+    public void Close() { All.TryRemove(Spid, out _); Unown(); Conn?.Dispose(); }
+    void Kill(int spid)
+    {
+        if (spid == Spid) throw new SqlError(6104, "Cannot use KILL to kill your own process.");
+        if (!All.TryRemove(spid, out var s)) throw new SqlError(6106, $"Process ID {spid} is not an active process ID.");
+        s.T.Kill();
+    }
 
     // ---------- databases ----------
     public static string DbFile(string name) => Path.Combine(Program.DataDir, name + ".sqlite");
@@ -43,7 +55,8 @@ public class Session
     {
         var c = new SqliteConnection(new SqliteConnectionStringBuilder { DataSource = file, Pooling = false, DefaultTimeout = 30 }.ToString());
         c.Open();
-        using (var cmd = c.CreateCommand()) { cmd.CommandText = "PRAGMA journal_mode=WAL; PRAGMA busy_timeout=30000; CREATE TABLE IF NOT EXISTS __objects(name TEXT COLLATE NOCASE PRIMARY KEY, type TEXT, definition TEXT);"; cmd.ExecuteNonQuery(); }
+        SQLitePCL.raw.sqlite3_db_config(c.Handle, 1013, 0, out int _); // SQLITE_DBCONFIG_DQS_DML off: an unknown "name" is an error, not a string
+        using (var cmd = c.CreateCommand()) { cmd.CommandText = "PRAGMA journal_mode=WAL; PRAGMA synchronous=NORMAL; PRAGMA busy_timeout=30000; CREATE TABLE IF NOT EXISTS __objects(name TEXT COLLATE NOCASE PRIMARY KEY, type TEXT, definition TEXT);"; cmd.ExecuteNonQuery(); }
         Fn.Register(c, null);
         if (s != null) c.CreateFunction("tsql_udf", (object[] a) => s.CallUdf((string)a[0], a.Skip(1).ToArray()), false);
         return c;
@@ -53,7 +66,7 @@ public class Session
         if (LoginDb == null && !File.Exists(DbFile("master"))) OpenFile(DbFile("master"), null).Dispose();
         var real = FindDb(name) ?? throw new SqlError(911, $"Database '{name}' does not exist. Make sure that the name is entered correctly.");
         var old = Db;
-        Conn?.Dispose(); attached.Clear(); colCache.Clear(); tranCount = 0;
+        Unown(); Conn?.Dispose(); attached.Clear(); colCache.Clear(); tranCount = 0;
         Conn = OpenFile(DbFile(real), this);
         Db = real; LoginDb ??= real;
         T.Env(1, real, old ?? "master");
@@ -61,7 +74,7 @@ public class Session
     public void Reset()
     {
         if (InTran) Sql("ROLLBACK");
-        tranCount = 0; noCount = false; frame = new Frame();
+        Unown(); tranCount = 0; noCount = false; frame = new Frame();
         Use(LoginDb);
     }
     bool InTran => SQLitePCL.raw.sqlite3_get_autocommit(Conn.Handle) == 0;
@@ -73,18 +86,18 @@ public class Session
     }
 
     // ---------- catalog ----------
-    public const string ObjectsSql = "SELECT rowid AS id, name, CASE type WHEN 'view' THEN 'V' ELSE 'U' END AS type FROM main.sqlite_master WHERE type IN ('table','view') UNION ALL SELECT rowid + 1000000, name, type FROM main.__objects UNION ALL SELECT rowid + 2000000, name, 'U' FROM temp.sqlite_master WHERE type = 'table'";
+    public const string ObjectsSql = "SELECT rowid AS id, name COLLATE NOCASE AS name, CASE type WHEN 'view' THEN 'V' ELSE 'U' END AS type FROM main.sqlite_master WHERE type IN ('table','view') UNION ALL SELECT rowid + 1000000, name, type FROM main.__objects UNION ALL SELECT rowid + 2000000, name, 'U' FROM temp.sqlite_master WHERE type = 'table'";
     public bool IsSystem(SchemaObjectName so) => SystemView(so) != null;
     public string SystemView(SchemaObjectName so)
     {
         string sch = so.SchemaIdentifier?.Value?.ToLowerInvariant(), b = so.BaseIdentifier.Value.ToLowerInvariant();
-        string Dbs() => string.Join(" UNION ALL ", Databases().Select((d, i) => $"SELECT {Tr.Lit(d)} AS name, {i + 1} AS database_id, {i + 1} AS dbid, 0 AS state, 'ONLINE' AS state_desc, {Tr.Lit(DbFile(d))} AS filename, 0 AS is_read_only"));
+        string Dbs() => string.Join(" UNION ALL ", Databases().Select((d, i) => $"SELECT {Tr.Lit(d)} COLLATE NOCASE AS name, {i + 1} AS database_id, {i + 1} AS dbid, 0 AS state, 'ONLINE' AS state_desc, {Tr.Lit(DbFile(d))} AS filename, 0 AS is_read_only"));
         if (sch == "information_schema")
             return b switch
             {
-                "tables" => $"SELECT {Tr.Lit(Db)} AS TABLE_CATALOG, 'dbo' AS TABLE_SCHEMA, name AS TABLE_NAME, CASE type WHEN 'view' THEN 'VIEW' ELSE 'BASE TABLE' END AS TABLE_TYPE FROM main.sqlite_master WHERE type IN ('table','view') AND name NOT LIKE 'sqlite%' AND name <> '__objects'",
-                "columns" => $"SELECT {Tr.Lit(Db)} AS TABLE_CATALOG, 'dbo' AS TABLE_SCHEMA, m.name AS TABLE_NAME, p.name AS COLUMN_NAME, p.cid + 1 AS ORDINAL_POSITION, p.dflt_value AS COLUMN_DEFAULT, CASE p.\"notnull\" WHEN 1 THEN 'NO' ELSE 'YES' END AS IS_NULLABLE, lower(CASE WHEN instr(p.type, '(') > 0 THEN substr(p.type, 1, instr(p.type, '(') - 1) ELSE p.type END) AS DATA_TYPE FROM main.sqlite_master m JOIN pragma_table_info(m.name) p WHERE m.type IN ('table','view')",
-                "routines" => $"SELECT {Tr.Lit(Db)} AS ROUTINE_CATALOG, 'dbo' AS ROUTINE_SCHEMA, name AS ROUTINE_NAME, CASE type WHEN 'P' THEN 'PROCEDURE' ELSE 'FUNCTION' END AS ROUTINE_TYPE, definition AS ROUTINE_DEFINITION FROM main.__objects",
+                "tables" => $"SELECT {Tr.Lit(Db)} AS TABLE_CATALOG, 'dbo' AS TABLE_SCHEMA, name COLLATE NOCASE AS TABLE_NAME, CASE type WHEN 'view' THEN 'VIEW' ELSE 'BASE TABLE' END AS TABLE_TYPE FROM main.sqlite_master WHERE type IN ('table','view') AND name NOT LIKE 'sqlite%' AND name <> '__objects'",
+                "columns" => $"SELECT {Tr.Lit(Db)} AS TABLE_CATALOG, 'dbo' AS TABLE_SCHEMA, m.name COLLATE NOCASE AS TABLE_NAME, p.name COLLATE NOCASE AS COLUMN_NAME, p.cid + 1 AS ORDINAL_POSITION, p.dflt_value AS COLUMN_DEFAULT, CASE p.\"notnull\" WHEN 1 THEN 'NO' ELSE 'YES' END AS IS_NULLABLE, replace(lower(CASE WHEN instr(p.type, '(') > 0 THEN substr(p.type, 1, instr(p.type, '(') - 1) ELSE p.type END), 'real ', '') AS DATA_TYPE FROM main.sqlite_master m JOIN pragma_table_info(m.name) p WHERE m.type IN ('table','view')",
+                "routines" => $"SELECT {Tr.Lit(Db)} AS ROUTINE_CATALOG, 'dbo' AS ROUTINE_SCHEMA, name COLLATE NOCASE AS ROUTINE_NAME, CASE type WHEN 'P' THEN 'PROCEDURE' ELSE 'FUNCTION' END AS ROUTINE_TYPE, definition AS ROUTINE_DEFINITION FROM main.__objects",
                 "views" => $"SELECT {Tr.Lit(Db)} AS TABLE_CATALOG, 'dbo' AS TABLE_SCHEMA, name AS TABLE_NAME FROM main.sqlite_master WHERE type = 'view'",
                 _ => null
             };
@@ -94,7 +107,7 @@ public class Session
                 "objects" or "sysobjects" or "tables" or "views" or "procedures" or "all_objects" when sch == "sys" || b == "sysobjects" =>
                     $"SELECT id AS object_id, id, name, type, type AS xtype, 1 AS schema_id, 0 AS parent_object_id, CASE type WHEN 'U' THEN 'USER_TABLE' WHEN 'V' THEN 'VIEW' WHEN 'P' THEN 'SQL_STORED_PROCEDURE' ELSE 'SQL_FUNCTION' END AS type_desc FROM ({ObjectsSql})"
                     + (b == "tables" ? " WHERE type = 'U'" : b == "views" ? " WHERE type = 'V'" : b == "procedures" ? " WHERE type = 'P'" : ""),
-                "columns" or "syscolumns" when sch == "sys" || b == "syscolumns" => $"SELECT o.id AS object_id, o.id, p.name, p.cid + 1 AS column_id FROM ({ObjectsSql}) o JOIN pragma_table_info(o.name) p",
+                "columns" or "syscolumns" when sch == "sys" || b == "syscolumns" => $"SELECT o.id AS object_id, o.id, p.name COLLATE NOCASE AS name, p.cid + 1 AS column_id FROM ({ObjectsSql}) o JOIN pragma_table_info(o.name) p",
                 "databases" or "sysdatabases" when sch == "sys" || b == "sysdatabases" => Dbs(),
                 "sysprocesses" => string.Join(" UNION ALL ", All.Values.Select(s => $"SELECT {s.Spid} AS spid, {DbId(s.Db)} AS dbid, 'sa' AS loginame, 'sleeping' AS status, '' AS program_name, '' AS hostname")),
                 "sysservers" or "servers" when sch == "sys" || b == "sysservers" => $"SELECT 0 AS srvid, 0 AS server_id, {Tr.Lit(Environment.MachineName)} AS srvname, {Tr.Lit(Environment.MachineName)} AS name, 'SQL Server' AS srvproduct, 'SQL Server' AS product, 0 AS is_linked",
@@ -113,7 +126,7 @@ public class Session
             bool auto = (c.ExecuteScalar() as string ?? "").Contains("AUTOINCREMENT");
             c.CommandText = $"PRAGMA table_info({Tr.Q(table)})";
             using var r = c.ExecuteReader();
-            while (r.Read()) l.Add((r.GetString(1), r.GetString(2), auto && r.GetInt32(5) == 1 && r.GetString(2) == "INTEGER"));
+            while (r.Read()) l.Add((r.GetString(1), Decl(r.GetString(2)), auto && r.GetInt32(5) == 1 && r.GetString(2) == "INTEGER"));
         }
         return colCache[table] = l;
     }
@@ -142,7 +155,14 @@ public class Session
     }
     Flow RunList(IEnumerable<TSqlStatement> list)
     {
-        foreach (var s in list) { var f = Exec(s); if (f != Flow.Next) return f; }
+        foreach (var s in list)
+        {
+            Flow f;
+            try { f = Exec(s); }
+            catch (SqlError e) when (tryDepth == 0 && e.Number is 2627 or 2601 or 515 or 547 or 8152 or 3701 or 2714 or 1801)
+            { T.Error(e); T.Done(frame.InProc ? (byte)0xFF : (byte)0xFD, 0x03, 0, 0); continue; }
+            if (f != Flow.Next) return f;
+        }
         return Flow.Next;
     }
     public object VarValue(string name) => frame.Vars.TryGetValue(name, out var v) ? v.val : null;
@@ -151,9 +171,9 @@ public class Session
         if (!frame.Vars.TryGetValue(name, out var cur)) throw new SqlError(137, $"Must declare the scalar variable \"{name}\".", 15);
         frame.Vars[name] = (cur.type, Fn.Conv(cur.type, v));
     }
-    SqliteCommand Cmd(string sql, Tr tr)
+    SqliteCommand Cmd(string sql, Tr tr, SqliteConnection conn = null)
     {
-        var c = Conn.CreateCommand(); c.CommandText = sql; c.CommandTimeout = 60;
+        var c = (conn ?? Conn).CreateCommand(); c.CommandText = sql; c.CommandTimeout = 60;
         if (tr != null)
             foreach (var v in tr.Used)
             {
@@ -162,7 +182,16 @@ public class Session
             }
         return c;
     }
-    int Sql(string sql, Tr tr = null) { try { using var c = Cmd(sql, tr); return c.ExecuteNonQuery(); } catch (SqliteException e) { throw Map(e); } }
+    int Sql(string sql, Tr tr = null, bool write = false)
+    {
+        try
+        {
+            if (write && !InTran && !sql.Contains("\"#") && !sql.Contains("\"@") && Writers.TryGetValue(Key, out var o) && o != this)
+                lock (o.Gate) { using var oc = Cmd(sql, tr, o.Conn); return oc.ExecuteNonQuery(); }
+            using var c = Cmd(sql, tr); return c.ExecuteNonQuery();
+        }
+        catch (SqliteException e) { throw Map(e); }
+    }
     object Scalar(string exprSql, Tr tr)
     {
         try { using var c = Cmd("SELECT " + exprSql, tr); var v = c.ExecuteScalar(); return v is DBNull ? null : v; } catch (SqliteException e) { throw Map(e); }
@@ -187,20 +216,22 @@ public class Session
     {
         var res = new string[n];
         if (SQLitePCL.raw.sqlite3_prepare_v2(Conn.Handle, sql, out var stmt) == 0)
-            using (stmt) for (int i = 0; i < n; i++) res[i] = SQLitePCL.raw.sqlite3_column_decltype(stmt, i).utf8_to_string();
+            using (stmt) for (int i = 0; i < n; i++) res[i] = Decl(SQLitePCL.raw.sqlite3_column_decltype(stmt, i).utf8_to_string());
         return res;
     }
+    static string Decl(string t) => t != null && t.StartsWith("real ", StringComparison.OrdinalIgnoreCase) ? t[5..] : t;
     static SqlError Map(SqliteException e)
     {
         var m = e.Message; Match x;
-        if ((x = Regex.Match(m, @"no such table: (?:\w+\.)?([^\s']+)")).Success) return new SqlError(208, $"Invalid object name '{x.Groups[1].Value}'.");
-        if ((x = Regex.Match(m, @"no such column: ([^\s']+)")).Success) return new SqlError(207, $"Invalid column name '{x.Groups[1].Value.Split('.').Last()}'.");
+        if ((x = Regex.Match(m, @"no such table: (?:\w+\.)?([^\s']+)")).Success) return new SqlError(208, $"Invalid object name '{x.Groups[1].Value.Trim('"')}'.");
+        if ((x = Regex.Match(m, @"no such column: ([^\s']+)")).Success) return new SqlError(207, $"Invalid column name '{x.Groups[1].Value.Split('.').Last().Trim('"')}'.");
         if ((x = Regex.Match(m, @"UNIQUE constraint failed: (\w+)\.")).Success) return new SqlError(2627, $"Violation of PRIMARY KEY constraint 'PK_{x.Groups[1].Value}'. Cannot insert duplicate key in object 'dbo.{x.Groups[1].Value}'.", 14);
         if ((x = Regex.Match(m, @"NOT NULL constraint failed: (\w+)\.(\w+)")).Success) return new SqlError(515, $"Cannot insert the value NULL into column '{x.Groups[2].Value}', table '{x.Groups[1].Value}'; column does not allow nulls. INSERT fails.");
         if ((x = Regex.Match(m, @"(?:table|view) ""?([^""\s]+)""? already exists")).Success) return new SqlError(2714, $"There is already an object named '{x.Groups[1].Value}' in the database.");
         if ((x = Regex.Match(m, @"no such function: (\w+)")).Success) return new SqlError(195, $"'{x.Groups[1].Value}' is not a recognized built-in function name.", 15);
         if (m.Contains("Conversion failed when converting date")) return new SqlError(241, "Conversion failed when converting date and/or time from character string.");
         if ((x = Regex.Match(m, @"Conversion failed[^']*'[^']*'[^.]*\.")).Success) return new SqlError(245, x.Value);
+        if ((x = Regex.Match(m, @"ambiguous column name: ([\w.]+)")).Success) return new SqlError(209, $"Ambiguous column name '{x.Groups[1].Value.Split('.').Last().Trim('\'', '"')}'.");
         if (m.Contains("syntax error")) return new SqlError(102, "Incorrect syntax: " + m, 15);
         return new SqlError(50000, m);
     }
@@ -244,7 +275,7 @@ public class Session
             case "time" when Ok(v => Fn.ToTime(v)): return new() { Tok = 0x29 };
             case "varbinary" or "binary" or "image" or "timestamp" or "blob": return new() { Tok = 0xA5, Plp = true };
             case "char" or "varchar" or "nchar" or "nvarchar" or "text" or "ntext" or "sysname" or "uniqueidentifier" or "xml":
-                return TdsType.NVarChar(m.Groups[2].Value is "max" or "-1" || b.EndsWith("text") || b == "xml" || vals.Any(v => Fn.ToStr(v).Length > 4000));
+                return TdsType.NVarChar(m.Groups[2].Value is "max" or "2147483647" or "-1" || b.EndsWith("text") || b == "xml" || vals.Any(v => Fn.ToStr(v).Length > 4000));
         }
         if (vals.Count > 0 && vals.All(v => v is long)) return Int();
         if (vals.Count > 0 && vals.All(v => v is long or double)) return new() { Tok = 0x6D, Len = 8 };
@@ -252,16 +283,64 @@ public class Session
         if (vals.Any(v => v is byte[])) return new() { Tok = 0xA5, Plp = true };
         return TdsType.NVarChar(vals.Any(v => Fn.ToStr(v).Length > 4000));
     }
-    static string Hint(ScalarExpression e) => e switch
+    // The SQL type SQL Server would give a select list expression, from the declared types of the columns it uses.
+    string Hint(ScalarExpression e, QuerySpecification q)
     {
-        CastCall c => Tr.TypeText(c.DataType), ConvertCall c => Tr.TypeText(c.DataType), ParenthesisExpression p => Hint(p.Expression),
-        FunctionCall f => f.FunctionName.Value.ToUpperInvariant() switch
+        string H(ScalarExpression x) => Hint(x, q);
+        static bool Dec(string t) => t != null && Regex.IsMatch(t, "^(decimal|numeric|money|smallmoney)", RegexOptions.IgnoreCase);
+        static bool Flt(string t) => t != null && Regex.IsMatch(t, "^(float|real)", RegexOptions.IgnoreCase);
+        static int Scale(string t) => t == null ? 0 : t.StartsWith("money", StringComparison.OrdinalIgnoreCase) ? 4 : Regex.Match(t, @",\s*(\d+)") is var m && m.Success ? int.Parse(m.Groups[1].Value) : 0;
+        switch (e)
         {
-            "COUNT" or "LEN" or "CHARINDEX" or "DATEDIFF" or "YEAR" or "MONTH" or "DAY" or "DATEPART" or "ROW_NUMBER" or "RANK" or "DENSE_RANK" => "int",
-            "GETDATE" or "SYSDATETIME" or "DATEADD" => "datetime", "ISNULL" or "COALESCE" => Hint(f.Parameters[0]), _ => null
-        },
-        StringLiteral => "nvarchar", _ => null
-    };
+            case CastCall c: return Tr.TypeText(c.DataType);
+            case ConvertCall c: return Tr.TypeText(c.DataType);
+            case ParenthesisExpression p: return H(p.Expression);
+            case ColumnReferenceExpression c when c.ColumnType == ColumnType.Regular: return ColType(c.MultiPartIdentifier.Identifiers, q);
+            case StringLiteral: return "nvarchar";
+            case IntegerLiteral: return "int";
+            case NumericLiteral n: return $"decimal(38,{(n.Value.Contains('.') ? n.Value.Length - n.Value.IndexOf('.') - 1 : 0)})";
+            case CoalesceExpression co: return co.Expressions.Select(H).FirstOrDefault(t => t != null);
+            case SearchedCaseExpression sc: return sc.WhenClauses.Select(w => H(w.ThenExpression)).FirstOrDefault(t => t != null) ?? H(sc.ElseExpression);
+            case SimpleCaseExpression si: return si.WhenClauses.Select(w => H(w.ThenExpression)).FirstOrDefault(t => t != null) ?? H(si.ElseExpression);
+            case ScalarSubquery { QueryExpression: QuerySpecification sq } when sq.SelectElements.Count == 1 && sq.SelectElements[0] is SelectScalarExpression se: return Hint(se.Expression, sq);
+            case UnaryExpression u: return H(u.Expression);
+            case BinaryExpression b:
+                {
+                    string x = H(b.FirstExpression), y = H(b.SecondExpression);
+                    if (Dec(x) || Dec(y)) return Flt(x) || Flt(y) ? "float" : $"decimal(38,{Math.Max(Scale(x), Scale(y))})";
+                    if (Flt(x) || Flt(y)) return "float";
+                    return x == y ? x : null;
+                }
+            case FunctionCall f:
+                var ps = f.Parameters;
+                switch (f.FunctionName.Value.ToUpperInvariant())
+                {
+                    case "COUNT" or "LEN" or "CHARINDEX" or "DATEDIFF" or "YEAR" or "MONTH" or "DAY" or "DATEPART" or "ROW_NUMBER" or "RANK" or "DENSE_RANK": return "int";
+                    case "COUNT_BIG": return "bigint";
+                    case "GETDATE" or "SYSDATETIME" or "GETUTCDATE": return "datetime";
+                    case "DATEADD": return H(ps[2]) ?? "datetime";
+                    case "SUM": return H(ps[0]) is string t && Dec(t) ? $"decimal(38,{Scale(t)})" : H(ps[0]);
+                    case "AVG": return H(ps[0]) is string a && (Dec(a) || Flt(a)) ? a : null;
+                    case "MIN" or "MAX" or "ABS" or "ROUND" or "FLOOR" or "CEILING" or "ISNULL": return ps.Count > 0 ? H(ps[0]) ?? (ps.Count > 1 ? H(ps[1]) : null) : null;
+                }
+                return null;
+            default: return null;
+        }
+    }
+    string ColType(IList<Identifier> ids, QuerySpecification q)
+    {
+        string col = ids[^1].Value, qual = ids.Count > 1 ? ids[^2].Value : null;
+        foreach (var t in q?.FromClause?.TableReferences.SelectMany(Flat) ?? Enumerable.Empty<TableReference>())
+        {
+            var alias = (t as TableReferenceWithAlias)?.Alias?.Value ?? (t as NamedTableReference)?.SchemaObject.BaseIdentifier.Value;
+            if (qual != null && !qual.Equals(alias, StringComparison.OrdinalIgnoreCase)) continue;
+            if (t is NamedTableReference n && Columns(n.SchemaObject.BaseIdentifier.Value).FirstOrDefault(c => c.name.Equals(col, StringComparison.OrdinalIgnoreCase)) is { name: not null } hit) return hit.type;
+            if (t is QueryDerivedTable { QueryExpression: QuerySpecification inner } && inner.SelectElements.OfType<SelectScalarExpression>().FirstOrDefault(e => Tr.ColName(e)?.Equals(col, StringComparison.OrdinalIgnoreCase) == true) is SelectScalarExpression se)
+                return Hint(se.Expression, inner);
+        }
+        return null;
+    }
+    static IEnumerable<TableReference> Flat(TableReference t) => t is JoinTableReference j ? Flat(j.FirstTableReference).Concat(Flat(j.SecondTableReference)) : t is JoinParenthesisTableReference p ? Flat(p.Join) : new[] { t };
 
     // ---------- statements ----------
     Flow Exec(TSqlStatement st)
@@ -270,9 +349,9 @@ public class Session
         switch (st)
         {
             case SelectStatement s: DoSelect(s); break;
-            case InsertStatement i: RowCount = Sql(Insert(i.InsertSpecification, tr, tr.Ctes(i.WithCtesAndXmlNamespaces)), tr); Done(0xC3, RowCount); break;
-            case UpdateStatement u: RowCount = Sql(tr.Ctes(u.WithCtesAndXmlNamespaces) + Update(u.UpdateSpecification, tr), tr); Done(0xC5, RowCount); break;
-            case DeleteStatement d: RowCount = Sql(tr.Ctes(d.WithCtesAndXmlNamespaces) + Delete(d.DeleteSpecification, tr), tr); Done(0xC4, RowCount); break;
+            case InsertStatement i: RowCount = Sql(Insert(i.InsertSpecification, tr, tr.Ctes(i.WithCtesAndXmlNamespaces)), tr, true); Done(0xC3, RowCount); break;
+            case UpdateStatement u: RowCount = Sql(tr.Ctes(u.WithCtesAndXmlNamespaces) + Update(u.UpdateSpecification, tr), tr, true); Done(0xC5, RowCount); break;
+            case DeleteStatement d: RowCount = Sql(tr.Ctes(d.WithCtesAndXmlNamespaces) + Delete(d.DeleteSpecification, tr), tr, true); Done(0xC4, RowCount); break;
             case MergeStatement m: Merge(m.MergeSpecification); break;
             case DeclareVariableStatement dv:
                 foreach (var d in dv.Declarations)
@@ -284,7 +363,7 @@ public class Session
                 break;
             case DeclareTableVariableStatement dt:
                 Sql($"DROP TABLE IF EXISTS temp.{Tr.Q(dt.Body.VariableName.Value)}");
-                Sql(CreateTable(dt.Body.VariableName.Value, dt.Body.Definition, true)); break;
+                Sql(CreateTable(dt.Body.VariableName.Value, dt.Body.Definition, true)); colCache.Remove(dt.Body.VariableName.Value); break;
             case SetVariableStatement sv:
                 {
                     object v = Eval(sv.Expression);
@@ -292,7 +371,8 @@ public class Session
                     SetVar(sv.Variable.Name, v); break;
                 }
             case PredicateSetStatement ps: if ((ps.Options & SetOptions.NoCount) != 0) noCount = ps.IsOn; break;
-            case SetCommandStatement or SetOnOffStatement or SetRowCountStatement or SetIdentityInsertStatement or SetTransactionIsolationLevelStatement or KillStatement or AlterDatabaseStatement or CreateIndexStatement or DropIndexStatement or WaitForStatement or CheckpointStatement or CreateStatisticsStatement or UpdateStatisticsStatement or AlterIndexStatement: break;
+            case KillStatement k: Kill(Convert.ToInt32(Fn.ToNumber(Eval(k.Parameter)))); break;
+            case SetCommandStatement or SetOnOffStatement or SetRowCountStatement or SetIdentityInsertStatement or SetTransactionIsolationLevelStatement or AlterDatabaseStatement or CreateIndexStatement or DropIndexStatement or WaitForStatement or CheckpointStatement or CreateStatisticsStatement or UpdateStatisticsStatement or AlterIndexStatement: break;
             case IfStatement ifs: return Test(ifs.Predicate) ? Exec(ifs.ThenStatement) : ifs.ElseStatement != null ? Exec(ifs.ElseStatement) : Flow.Next;
             case WhileStatement w:
                 for (int n = 0; Test(w.Predicate); n++)
@@ -307,8 +387,12 @@ public class Session
             case BeginEndBlockStatement be: return RunList(be.StatementList.Statements);
             case ReturnStatement r: frame.Ret = r.Expression != null ? Eval(r.Expression) : null; return Flow.Return;
             case TryCatchStatement tc:
-                try { return RunList(tc.TryStatements.Statements); }
-                catch (SqlError e) { LastError = e; return RunList(tc.CatchStatements.Statements); }
+                {
+                    Flow r = Flow.Next; SqlError err = null; tryDepth++;
+                    try { r = RunList(tc.TryStatements.Statements); } catch (SqlError e) { err = e; } finally { tryDepth--; }
+                    if (err != null) { LastError = err; r = RunList(tc.CatchStatements.Statements); }
+                    return r;
+                }
             case PrintStatement p: T.Error(new SqlError(0, Fn.ToStr(Eval(p.Expression)) ?? "", 0), true); break;
             case RaiseErrorStatement re:
                 {
@@ -374,6 +458,7 @@ public class Session
                     break;
                 }
             case DropViewStatement dvs: foreach (var o in dvs.Objects) Sql($"DROP VIEW IF EXISTS {Tr.Q(o.BaseIdentifier.Value)}"); break;
+            case CreateTypeTableStatement ctt: StoreObject(ctt, ctt.Name.BaseIdentifier.Value); break;
             case ProcedureStatementBodyBase pb: StoreObject(pb, pb is ProcedureStatementBody p0 ? p0.ProcedureReference.Name.BaseIdentifier.Value : ((FunctionStatementBody)pb).Name.BaseIdentifier.Value); break;
             case DropObjectsStatement dob:
                 foreach (var o in dob.Objects)
@@ -383,7 +468,7 @@ public class Session
                     Sql($"DELETE FROM __objects WHERE name = {Tr.Lit(n)}");
                 }
                 break;
-            case CreateTriggerStatement or AlterTriggerStatement or DropTriggerStatement or EnableDisableTriggerStatement: Console.WriteLine("trigger statement ignored"); break;
+            case CreateTriggerStatement or AlterTriggerStatement or DropTriggerStatement or EnableDisableTriggerStatement: Console.WriteLine(st.GetType().Name + " ignored"); break;
             default: throw new SqlError(40000, $"The SQL Server stand-in does not run {st.GetType().Name}.");
         }
         return Flow.Next;
@@ -425,7 +510,7 @@ public class Session
         if (spec != null && spec.SelectElements.All(e => e is SelectScalarExpression) && spec.SelectElements.Count == names.Length)
         {
             names = spec.SelectElements.Select(Tr.ColName).ToArray();
-            hints = spec.SelectElements.Select(e => Hint(((SelectScalarExpression)e).Expression)).ToArray();
+            hints = spec.SelectElements.Select(e => Hint(((SelectScalarExpression)e).Expression, spec)).ToArray();
         }
         SendRows(rs, names, decl, hints);
     }
@@ -521,10 +606,10 @@ public class Session
     {
         var sb = new StringBuilder(Tr.Q(c.ColumnIdentifier.Value));
         if (c.ComputedColumnExpression != null) return sb + " AS (" + new Tr(this).E(c.ComputedColumnExpression) + ")";
-        var type = c.DataType != null ? Tr.TypeText(c.DataType) : "sql_variant";
+        var type = Regex.Replace(c.DataType != null ? Tr.TypeText(c.DataType) : "sql_variant", @"\(\s*max\s*\)", "(2147483647)", RegexOptions.IgnoreCase);
         if (c.IdentityOptions != null && !alter) return sb + " INTEGER PRIMARY KEY AUTOINCREMENT";
-        // SQLite takes only numbers in a type's parentheses: (max) is kept as (-1) and read back as max.
-        sb.Append(' ').Append(type.Replace("(max)", "(-1)"));
+        // "real " gives decimal and money columns SQLite's REAL affinity, so 15 / 100 divides as SQL Server's decimal does
+        sb.Append(' ').Append(Regex.IsMatch(type, "^(decimal|numeric|money|smallmoney)", RegexOptions.IgnoreCase) ? "real " + type : type);
         foreach (var k in c.Constraints)
         {
             if (k is NullableConstraintDefinition { Nullable: false } && !alter) sb.Append(" NOT NULL");
@@ -546,12 +631,12 @@ public class Session
             if (!(k.IsPrimaryKey && ident)) parts.Add((k.IsPrimaryKey ? "PRIMARY KEY (" : "UNIQUE (") + string.Join(", ", k.Columns.Select(x => Tr.Q(x.Column.MultiPartIdentifier.Identifiers.Last().Value))) + ")");
         return $"CREATE {(temp ? "TEMP " : "")}TABLE {Tr.Q(name)} ({string.Join(", ", parts)})";
     }
-    void StoreObject(ProcedureStatementBodyBase b, string name)
+    void StoreObject(TSqlStatement b, string name)
     {
         var text = string.Concat(Enumerable.Range(b.FirstTokenIndex, b.LastTokenIndex - b.FirstTokenIndex + 1).Select(i => b.ScriptTokenStream[i].Text));
         text = Regex.Replace(text, @"^\s*(create\s+or\s+alter|alter)\b", "CREATE", RegexOptions.IgnoreCase);
-        string type = b is ProcedureStatementBody ? "P" : ((FunctionStatementBody)b).ReturnType switch { SelectFunctionReturnType => "IF", TableValuedFunctionReturnType => "TF", _ => "FN" };
-        bool create = b is CreateProcedureStatement or CreateFunctionStatement;
+        string type = b is CreateTypeTableStatement ? "TT" : b is ProcedureStatementBody ? "P" : ((FunctionStatementBody)b).ReturnType switch { SelectFunctionReturnType => "IF", TableValuedFunctionReturnType => "TF", _ => "FN" };
+        bool create = b is CreateProcedureStatement or CreateFunctionStatement or CreateTypeTableStatement;
         if (create && ObjDef(name) != null) throw new SqlError(2714, $"There is already an object named '{name}' in the database.");
         Sql($"INSERT OR REPLACE INTO __objects(name, type, definition) VALUES ({Tr.Lit(name)}, '{type}', {Tr.Lit(text)})");
     }
@@ -563,11 +648,23 @@ public class Session
         for (int k = 0; k < ps.Count; k++)
         {
             var p = ps[k]; var pn = p.VariableName.Value;
-            var a = args.FindIndex(x => x.name != null && x.name.Equals(pn, StringComparison.OrdinalIgnoreCase));
+            var a = args.FindIndex(x => x.name != null && x.name.TrimStart('@').Equals(pn.TrimStart('@'), StringComparison.OrdinalIgnoreCase));
             if (a < 0 && k < args.Count && args[k].name == null) a = k;
             object v = a >= 0 ? args[a].val : p.Value != null ? Eval(p.Value) : throw new SqlError(201, $"Procedure or function expects parameter '{pn}', which was not supplied.");
             frame.Vars[pn] = (Tr.TypeText(p.DataType), null);
-            SetVar(pn, v);
+            if (v is List<object[]> rows) TableParam(pn, Tr.TypeText(p.DataType), rows); else SetVar(pn, v);
+        }
+    }
+    void TableParam(string name, string type, List<object[]> rows)
+    {
+        var def = Parsed<CreateTypeTableStatement>(ObjDef(type.Split('.').Last(), "TT") ?? throw new SqlError(2715, $"Column, parameter, or variable #1: Cannot find data type {type}."));
+        Sql($"DROP TABLE IF EXISTS temp.{Tr.Q(name)}"); Sql(CreateTable(name, def.Definition, true)); colCache.Remove(name);
+        foreach (var row in rows)
+        {
+            using var c = Conn.CreateCommand();
+            c.CommandText = $"INSERT INTO {Tr.Q(name)} VALUES ({string.Join(", ", row.Select((_, i) => "$p" + i))})";
+            for (int i = 0; i < row.Length; i++) c.Parameters.AddWithValue("$p" + i, row[i] ?? DBNull.Value);
+            c.ExecuteNonQuery();
         }
     }
     public int RunProc(string name, List<(string name, object val, bool output)> args, Dictionary<string, object> outs)
@@ -680,17 +777,17 @@ public class Session
     // ---------- transactions ----------
     void Begin(bool env)
     {
-        if (tranCount++ == 0 && !InTran) { Sql("BEGIN IMMEDIATE"); tranId++; if (env) T.EnvTran(8, tranId); }
+        if (tranCount++ == 0 && !InTran) { Sql("BEGIN IMMEDIATE"); Writers[Key] = this; tranId++; if (env) T.EnvTran(8, tranId); }
     }
     void Commit(bool env)
     {
         if (tranCount == 0) throw new SqlError(3902, "The COMMIT TRANSACTION request has no corresponding BEGIN TRANSACTION.");
-        if (--tranCount == 0 && InTran) { Sql("COMMIT"); if (env) T.EnvTran(9, tranId); }
+        if (--tranCount == 0 && InTran) { Sql("COMMIT"); Unown(); if (env) T.EnvTran(9, tranId); }
     }
     void Rollback(bool env)
     {
         if (tranCount == 0) throw new SqlError(3903, "The ROLLBACK TRANSACTION request has no corresponding BEGIN TRANSACTION.");
-        tranCount = 0; if (InTran) Sql("ROLLBACK"); if (env) T.EnvTran(10, tranId);
+        tranCount = 0; if (InTran) Sql("ROLLBACK"); Unown(); if (env) T.EnvTran(10, tranId);
     }
     public void TransactionRequest(BinaryReader r)
     {
@@ -728,7 +825,7 @@ public class Session
             int ret = SystemProc(name, args, outs) ?? RunProc(name, args, outs);
             T.ReturnStatus(ret);
             for (int i = 0; i < args.Count; i++)
-                if (args[i].output) T.ReturnValue(i, args[i].name, types[i], outs.TryGetValue(args[i].name ?? "", out var v) ? v : args[i].val);
+                if (args[i].output) T.ReturnValue(i, args[i].name, types[i], outs.TryGetValue("@" + (args[i].name ?? "").TrimStart('@'), out var v) ? v : args[i].val);
             T.Done(0xFE, (ushort)(s.Position < s.Length ? 1 : 0), 0xE0, 0);
         }
     }

@@ -1,6 +1,7 @@
 // Stand-in for Microsoft SQL Server's network side: a TDS 7.4 listener on 127.0.0.1 that the program's
 // System.Data.SqlClient connects to (prelogin without encryption, any login, SQL batches, RPC, transactions).
-// Settings: SQLSTANDIN_PORT (default 1433) and SQLSTANDIN_DATA (data folder, default ./sqldata), or args: port folder.
+// Settings: SQLSTANDIN_PORT (default 1433) and SQLSTANDIN_DATA (data folder, default ./sqldata), or args: port folder;
+// SQLSTANDIN_BROWSER_PORT (UDP, default 1434, 0 = off) answers instance names such as .\SQLEXPRESS with that port.
 using System.Net;
 using System.Net.Sockets;
 using System.Text;
@@ -16,6 +17,8 @@ public static class Program
         int port = int.Parse(args.Length > 0 ? args[0] : Environment.GetEnvironmentVariable("SQLSTANDIN_PORT") ?? "1433");
         DataDir = Path.GetFullPath(args.Length > 1 ? args[1] : Environment.GetEnvironmentVariable("SQLSTANDIN_DATA") ?? "sqldata");
         Directory.CreateDirectory(DataDir);
+        int browser = int.Parse(Environment.GetEnvironmentVariable("SQLSTANDIN_BROWSER_PORT") ?? "1434");
+        if (browser > 0) new Thread(() => Browser(browser, port)) { IsBackground = true }.Start();
         var l = new TcpListener(IPAddress.Loopback, port);
         l.Start();
         Console.WriteLine($"SQL Server stand-in listening on 127.0.0.1:{port}, data in {DataDir}");
@@ -25,12 +28,31 @@ public static class Program
             new Thread(() => { try { new TdsConnection(c).Run(); } catch (Exception e) { Console.WriteLine("session ended: " + e.Message); } finally { c.Close(); } }) { IsBackground = true }.Start();
         }
     }
+    /// <summary>SQL Server Browser (SSRP on UDP): tells a client that names an instance (host\SQLEXPRESS) the TCP port.</summary>
+    static void Browser(int udpPort, int tcpPort)
+    {
+        try
+        {
+            using var u = new UdpClient(new IPEndPoint(IPAddress.Loopback, udpPort));
+            while (true)
+            {
+                IPEndPoint from = null; var req = u.Receive(ref from);
+                if (req.Length == 0 || req[0] is not (3 or 4)) continue;
+                var inst = req[0] == 4 ? Encoding.ASCII.GetString(req, 1, req.Length - 1).TrimEnd('\0') : "MSSQLSERVER";
+                var body = Encoding.ASCII.GetBytes($"ServerName;{Environment.MachineName};InstanceName;{inst};IsClustered;No;Version;12.0.2000.8;tcp;{tcpPort};;");
+                var resp = new byte[3 + body.Length]; resp[0] = 5; resp[1] = (byte)body.Length; resp[2] = (byte)(body.Length >> 8); body.CopyTo(resp, 3);
+                u.Send(resp, resp.Length, from);
+            }
+        }
+        catch (Exception e) { Console.WriteLine("browser: " + e.Message); }
+    }
 }
 
 /// <summary>A value's SQL type as TDS describes it (COLMETADATA, RPC parameters, RETURNVALUE).</summary>
 public class TdsType
 {
     public byte Tok; public int Len; public byte Prec, Scale; public bool Plp;
+    public List<TdsType> Cols; public string TypeName;
     public static readonly byte[] Collation = { 0x09, 0x04, 0xD0, 0x00, 0x34 };
     public static TdsType NVarChar(bool max) => new() { Tok = 0xE7, Len = max ? 0xFFFF : 8000, Plp = max };
     public string SqlName => Tok switch
@@ -123,6 +145,15 @@ public class TdsType
             case 0xE7: case 0xEF: case 0xA7: case 0xAF: t.Len = r.ReadUInt16(); r.ReadBytes(5); t.Plp = t.Len == 0xFFFF; break;
             case 0x22: t.Len = r.ReadInt32(); break;
             case 0x23: case 0x63: t.Len = r.ReadInt32(); r.ReadBytes(5); break;
+            case 0xF3: // table-valued parameter: type name, column metadata, optional ordering tokens
+                {
+                    string B() => Encoding.Unicode.GetString(r.ReadBytes(r.ReadByte() * 2));
+                    B(); B(); t.TypeName = B(); t.Cols = new();
+                    int n = r.ReadUInt16();
+                    for (int i = 0; n != 0xFFFF && i < n; i++) { r.ReadUInt32(); r.ReadUInt16(); t.Cols.Add(ReadInfo(r)); B(); }
+                    for (byte k = r.ReadByte(); k != 0; k = r.ReadByte()) { int c = r.ReadUInt16(); r.ReadBytes(c * (k == 0x10 ? 3 : 2)); }
+                    break;
+                }
             case 0xF1: if (r.ReadByte() != 0) { r.ReadBytes(r.ReadByte()); r.ReadBytes(r.ReadByte() * 2); r.ReadBytes(r.ReadUInt16() * 2); } t.Plp = true; break;
             default: throw new NotSupportedException($"TDS type 0x{t.Tok:X2}");
         }
@@ -131,6 +162,12 @@ public class TdsType
     /// <summary>Reads an RPC parameter's value as a .NET value (dates as canonical strings).</summary>
     public object ReadValue(BinaryReader r)
     {
+        if (Tok == 0xF3)
+        {
+            var rows = new List<object[]>();
+            while (r.ReadByte() == 1) rows.Add(Cols.Select(c => c.ReadValue(r)).ToArray());
+            return rows;
+        }
         bool fixedLen = Tok is 0x38 or 0x7F or 0x30 or 0x34 or 0x32 or 0x3E or 0x3B or 0x3D or 0x3A or 0x3C or 0x7A or 0x1F;
         byte[] b;
         if (Plp) b = ReadPlp(r);
@@ -194,12 +231,13 @@ public class SqlError : Exception
 /// <summary>One client connection: reads TDS messages, answers with token streams.</summary>
 public class TdsConnection
 {
-    readonly NetworkStream ns;
+    readonly NetworkStream ns; readonly TcpClient client;
     int packetSize = 4096;
     public readonly MemoryStream Out = new();
     public readonly BinaryWriter W;
     Session session;
-    public TdsConnection(TcpClient c) { ns = c.GetStream(); W = new BinaryWriter(Out, Encoding.Unicode); }
+    public void Kill() { try { client.Close(); } catch { } }
+    public TdsConnection(TcpClient c) { client = c; c.NoDelay = true; ns = c.GetStream(); W = new BinaryWriter(Out, Encoding.Unicode); }
 
     (byte type, byte status, byte[] data) ReadMessage()
     {
@@ -226,14 +264,15 @@ public class TdsConnection
     public void Flush()
     {
         var data = Out.ToArray(); Out.SetLength(0);
-        int max = packetSize - 8, o = 0; byte id = 1;
+        int max = packetSize - 8, o = 0; byte id = 1; var all = new MemoryStream();
         do
         {
             int n = Math.Min(max, data.Length - o);
             bool last = o + n >= data.Length;
             var h = new byte[] { 4, (byte)(last ? 1 : 0), (byte)((n + 8) >> 8), (byte)(n + 8), 0, 0, id++, 0 };
-            ns.Write(h); ns.Write(data, o, n); o += n;
+            all.Write(h); all.Write(data, o, n); o += n;
         } while (o < data.Length);
+        ns.Write(all.GetBuffer(), 0, (int)all.Length);
     }
 
     public void Run()
@@ -248,7 +287,7 @@ public class TdsConnection
                 case 0x12: PreLogin(); break;
                 case 0x10: Login(data); break;
                 case 0x06: Done(0xFD, 0x20, 0, 0); Flush(); continue;
-                default:
+                default: lock (session.Gate) {
                     if ((status & 0x18) != 0) { session.Reset(); Env(18, null, null); }
                     SkipHeaders(r);
                     try
@@ -259,7 +298,7 @@ public class TdsConnection
                     }
                     catch (SqlError e) { Error(e); Done(0xFD, 0x02, 0, 0); }
                     catch (Exception e) { Console.WriteLine(e); Error(new SqlError(50000, e.Message)); Done(0xFD, 0x02, 0, 0); }
-                    break;
+                    break; }
             }
             Flush();
         }
