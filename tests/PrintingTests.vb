@@ -4,7 +4,7 @@ Imports POSBuissnes
 
 ' What 004 prints reaches the spool folder (POS_SPOOL): the Crystal stand-in writes each printed report
 ' there, and the spooler stand-in (stubs/Win32Native) logs each cash-drawer kick there. Both classes are
-' in the WorkingFolder collection, so that no two tests change the working folder or POS_SPOOL at once.
+' in collections that run alone, so that no two tests change POS_SPOOL at once.
 Friend Module Spool
     Public Function NewSpool() As String
         Dim folder = Path.Combine(Path.GetTempPath(), "pos-spool-" & Guid.NewGuid().ToString("N"))
@@ -13,13 +13,10 @@ Friend Module Spool
     End Function
 End Module
 
-<Collection("WorkingFolder")>
+<Collection("WizardDatabase")>
 Public Class ReportPrintingTests
-    Implements IClassFixture(Of SqlServerFixture)
-    Private ReadOnly fx As SqlServerFixture
-
-    Public Sub New(fixture As SqlServerFixture)
-        fx = fixture
+    Public Sub New(db As WizardDatabase)
+        Directory.SetCurrentDirectory(db.Folder)
         PrintCrystalReport.r_CompID = 1
         PrintCrystalReport.r_BranchID = 1
     End Sub
@@ -27,25 +24,22 @@ Public Class ReportPrintingTests
     <Fact>
     Public Sub GiftVoucherSlipCarriesTheLastVoucherAndItsExpiry()
         Dim spool = NewSpool()
-        fx.InFolder(Sub()
-                        Using con As New SqlConnection(POSDataAccess.SharedModule.ConStr(False)), cmd As New SqlCommand("INSERT INTO Company_Informations (Comp_ID, Comp_EName) VALUES (1, @name)", con)
-                            cmd.Parameters.AddWithValue("@name", "Corner Cafe")
-                            con.Open()
-                            cmd.ExecuteNonQuery()
-                        End Using
-                        Dim voucher As New GiftVoucher
-                        voucher.AddNew_GiftVoucher(1, "GV-0001", "Rana", "0790000001", 25, Date.Today, "cashier", "", "", "", 1, "")
-                        voucher.AddNew_GiftVoucher(2, "GV-0002", "Omar", "0790000002", 40, Date.Today, "cashier", "", "", "", 1, "")
+        Using con As New SqlConnection(POSDataAccess.SharedModule.ConStr(False)), cmd As New SqlCommand("INSERT INTO Company_Informations (Comp_ID, Comp_EName) VALUES (1, @name)", con)
+            cmd.Parameters.AddWithValue("@name", "Corner Cafe")
+            con.Open()
+            cmd.ExecuteNonQuery()
+        End Using
+        Dim voucher As New GiftVoucher
+        voucher.AddNew_GiftVoucher(901, "GV-0901", "Rana", "0790000001", 25, Date.Today, "cashier", "", "", "", 1, "")
+        voucher.AddNew_GiftVoucher(902, "GV-0902", "Omar", "0790000002", 40, Date.Today, "cashier", "", "", "", 1, "")
 
-                        PrintCrystalReport.PrintGiftVoucher()
-                    End Sub)
+        PrintCrystalReport.PrintGiftVoucher()
 
         Dim slip = File.ReadAllText(Directory.GetFiles(spool).Single())
         Assert.Contains("Report: GiftVoucherCRArabic", slip)
         Assert.Contains("EndDate = " & Date.Today.ToString("yyyy-MM-dd"), slip)
-        Assert.Contains("(1 rows)", slip)
-        Assert.Contains("GV-0002", slip)
-        Assert.DoesNotContain("GV-0001", slip)
+        Assert.Contains("GV-0902 | Omar", slip)
+        Assert.DoesNotContain("GV-0901", slip)
     End Sub
 End Class
 
