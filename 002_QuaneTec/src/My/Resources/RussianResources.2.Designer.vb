@@ -1,1567 +1,1567 @@
 Namespace My.Resources
 
-    Partial Friend Class RussianResources
+    Partial Friend Module RussianResources
 
-        Private Shared resourceCulture As Global.System.Globalization.CultureInfo
+        Private resourceCulture As Global.System.Globalization.CultureInfo
 
-        Friend Shared ReadOnly Property CarColor() As String
+        Friend ReadOnly Property CarColor() As String
             Get
                 Return ResourceManager.GetString("CarColor", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property Card() As String
+        Friend ReadOnly Property Card() As String
             Get
                 Return ResourceManager.GetString("Card", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CardExpired() As String
+        Friend ReadOnly Property CardExpired() As String
             Get
                 Return ResourceManager.GetString("CardExpired", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CardNo() As String
+        Friend ReadOnly Property CardNo() As String
             Get
                 Return ResourceManager.GetString("CardNo", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CardNoRenewed() As String
+        Friend ReadOnly Property CardNoRenewed() As String
             Get
                 Return ResourceManager.GetString("CardNoRenewed", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CardNumber() As String
+        Friend ReadOnly Property CardNumber() As String
             Get
                 Return ResourceManager.GetString("CardNumber", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CarInformations() As String
+        Friend ReadOnly Property CarInformations() As String
             Get
                 Return ResourceManager.GetString("CarInformations", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CarNo() As String
+        Friend ReadOnly Property CarNo() As String
             Get
                 Return ResourceManager.GetString("CarNo", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CarrencySymbol() As String
+        Friend ReadOnly Property CarrencySymbol() As String
             Get
                 Return ResourceManager.GetString("CarrencySymbol", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CarType() As String
+        Friend ReadOnly Property CarType() As String
             Get
                 Return ResourceManager.GetString("CarType", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property Cash() As String
+        Friend ReadOnly Property Cash() As String
             Get
                 Return ResourceManager.GetString("Cash", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property Cash1() As String
+        Friend ReadOnly Property Cash1() As String
             Get
                 Return ResourceManager.GetString("Cash1", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property Casheir() As String
+        Friend ReadOnly Property Casheir() As String
             Get
                 Return ResourceManager.GetString("Casheir", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property Casher() As String
+        Friend ReadOnly Property Casher() As String
             Get
                 Return ResourceManager.GetString("Casher", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property Casherir() As String
+        Friend ReadOnly Property Casherir() As String
             Get
                 Return ResourceManager.GetString("Casherir", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CashID() As String
+        Friend ReadOnly Property CashID() As String
             Get
                 Return ResourceManager.GetString("CashID", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property Cashier() As String
+        Friend ReadOnly Property Cashier() As String
             Get
                 Return ResourceManager.GetString("Cashier", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CashierName() As String
+        Friend ReadOnly Property CashierName() As String
             Get
                 Return ResourceManager.GetString("CashierName", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CashInBranches() As String
+        Friend ReadOnly Property CashInBranches() As String
             Get
                 Return ResourceManager.GetString("CashInBranches", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CashInSondooq() As String
+        Friend ReadOnly Property CashInSondooq() As String
             Get
                 Return ResourceManager.GetString("CashInSondooq", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CashName() As String
+        Friend ReadOnly Property CashName() As String
             Get
                 Return ResourceManager.GetString("CashName", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CashPay() As String
+        Friend ReadOnly Property CashPay() As String
             Get
                 Return ResourceManager.GetString("CashPay", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CashPoint() As String
+        Friend ReadOnly Property CashPoint() As String
             Get
                 Return ResourceManager.GetString("CashPoint", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CashPre() As String
+        Friend ReadOnly Property CashPre() As String
             Get
                 Return ResourceManager.GetString("CashPre", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CashPrinter() As String
+        Friend ReadOnly Property CashPrinter() As String
             Get
                 Return ResourceManager.GetString("CashPrinter", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CashValue() As String
+        Friend ReadOnly Property CashValue() As String
             Get
                 Return ResourceManager.GetString("CashValue", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CatDiscount() As String
+        Friend ReadOnly Property CatDiscount() As String
             Get
                 Return ResourceManager.GetString("CatDiscount", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property Categories() As String
+        Friend ReadOnly Property Categories() As String
             Get
                 Return ResourceManager.GetString("Categories", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CatNo() As String
+        Friend ReadOnly Property CatNo() As String
             Get
                 Return ResourceManager.GetString("CatNo", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CatReturn() As String
+        Friend ReadOnly Property CatReturn() As String
             Get
                 Return ResourceManager.GetString("CatReturn", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CatSales() As String
+        Friend ReadOnly Property CatSales() As String
             Get
                 Return ResourceManager.GetString("CatSales", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CatStatus() As String
+        Friend ReadOnly Property CatStatus() As String
             Get
                 Return ResourceManager.GetString("CatStatus", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CatSubNo() As String
+        Friend ReadOnly Property CatSubNo() As String
             Get
                 Return ResourceManager.GetString("CatSubNo", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property Change() As String
+        Friend ReadOnly Property Change() As String
             Get
                 Return ResourceManager.GetString("Change", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property ChangeColor() As String
+        Friend ReadOnly Property ChangeColor() As String
             Get
                 Return ResourceManager.GetString("ChangeColor", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property ChangeItemQty() As String
+        Friend ReadOnly Property ChangeItemQty() As String
             Get
                 Return ResourceManager.GetString("ChangeItemQty", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property ChangeOrderDisplay() As String
+        Friend ReadOnly Property ChangeOrderDisplay() As String
             Get
                 Return ResourceManager.GetString("ChangeOrderDisplay", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property ChangePermitions() As String
+        Friend ReadOnly Property ChangePermitions() As String
             Get
                 Return ResourceManager.GetString("ChangePermitions", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property ChangePrice() As String
+        Friend ReadOnly Property ChangePrice() As String
             Get
                 Return ResourceManager.GetString("ChangePrice", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property changeQty() As String
+        Friend ReadOnly Property changeQty() As String
             Get
                 Return ResourceManager.GetString("changeQty", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property ChangeSalePrice() As String
+        Friend ReadOnly Property ChangeSalePrice() As String
             Get
                 Return ResourceManager.GetString("ChangeSalePrice", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property ChangeSalePricePass() As String
+        Friend ReadOnly Property ChangeSalePricePass() As String
             Get
                 Return ResourceManager.GetString("ChangeSalePricePass", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property ChangeTotal() As String
+        Friend ReadOnly Property ChangeTotal() As String
             Get
                 Return ResourceManager.GetString("ChangeTotal", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property ChangeVisa() As String
+        Friend ReadOnly Property ChangeVisa() As String
             Get
                 Return ResourceManager.GetString("ChangeVisa", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property Check() As String
+        Friend ReadOnly Property Check() As String
             Get
                 Return ResourceManager.GetString("Check", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CheckIn() As String
+        Friend ReadOnly Property CheckIn() As String
             Get
                 Return ResourceManager.GetString("CheckIn", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property checkLinces() As String
+        Friend ReadOnly Property checkLinces() As String
             Get
                 Return ResourceManager.GetString("checkLinces", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CheckNo() As String
+        Friend ReadOnly Property CheckNo() As String
             Get
                 Return ResourceManager.GetString("CheckNo", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CheckOut() As String
+        Friend ReadOnly Property CheckOut() As String
             Get
                 Return ResourceManager.GetString("CheckOut", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CheckPrint() As String
+        Friend ReadOnly Property CheckPrint() As String
             Get
                 Return ResourceManager.GetString("CheckPrint", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CheckSysDate() As String
+        Friend ReadOnly Property CheckSysDate() As String
             Get
                 Return ResourceManager.GetString("CheckSysDate", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CheqDate() As String
+        Friend ReadOnly Property CheqDate() As String
             Get
                 Return ResourceManager.GetString("CheqDate", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CheqStatus() As String
+        Friend ReadOnly Property CheqStatus() As String
             Get
                 Return ResourceManager.GetString("CheqStatus", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property Cheque() As String
+        Friend ReadOnly Property Cheque() As String
             Get
                 Return ResourceManager.GetString("Cheque", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property Cheque1() As String
+        Friend ReadOnly Property Cheque1() As String
             Get
                 Return ResourceManager.GetString("Cheque1", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property ChequeBook() As String
+        Friend ReadOnly Property ChequeBook() As String
             Get
                 Return ResourceManager.GetString("ChequeBook", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property ChequeBookNo() As String
+        Friend ReadOnly Property ChequeBookNo() As String
             Get
                 Return ResourceManager.GetString("ChequeBookNo", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property ChequeNo() As String
+        Friend ReadOnly Property ChequeNo() As String
             Get
                 Return ResourceManager.GetString("ChequeNo", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property ChoosPrint() As String
+        Friend ReadOnly Property ChoosPrint() As String
             Get
                 Return ResourceManager.GetString("ChoosPrint", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property ChoseItems() As String
+        Friend ReadOnly Property ChoseItems() As String
             Get
                 Return ResourceManager.GetString("ChoseItems", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property City() As String
+        Friend ReadOnly Property City() As String
             Get
                 Return ResourceManager.GetString("City", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property Clear() As String
+        Friend ReadOnly Property Clear() As String
             Get
                 Return ResourceManager.GetString("Clear", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property Clearance() As String
+        Friend ReadOnly Property Clearance() As String
             Get
                 Return ResourceManager.GetString("Clearance", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property ClearItems() As String
+        Friend ReadOnly Property ClearItems() As String
             Get
                 Return ResourceManager.GetString("ClearItems", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property ClientID() As String
+        Friend ReadOnly Property ClientID() As String
             Get
                 Return ResourceManager.GetString("ClientID", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property Close() As String
+        Friend ReadOnly Property Close() As String
             Get
                 Return ResourceManager.GetString("Close", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CloseAccount() As String
+        Friend ReadOnly Property CloseAccount() As String
             Get
                 Return ResourceManager.GetString("CloseAccount", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CloseAuto() As String
+        Friend ReadOnly Property CloseAuto() As String
             Get
                 Return ResourceManager.GetString("CloseAuto", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CloseHidden() As String
+        Friend ReadOnly Property CloseHidden() As String
             Get
                 Return ResourceManager.GetString("CloseHidden", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CloseLightCode() As String
+        Friend ReadOnly Property CloseLightCode() As String
             Get
                 Return ResourceManager.GetString("CloseLightCode", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CloseTableorOrder() As String
+        Friend ReadOnly Property CloseTableorOrder() As String
             Get
                 Return ResourceManager.GetString("CloseTableorOrder", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property Code() As String
+        Friend ReadOnly Property Code() As String
             Get
                 Return ResourceManager.GetString("Code", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property Code1() As String
+        Friend ReadOnly Property Code1() As String
             Get
                 Return ResourceManager.GetString("Code1", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property codeBarcode() As String
+        Friend ReadOnly Property codeBarcode() As String
             Get
                 Return ResourceManager.GetString("codeBarcode", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CodeCloseTable() As String
+        Friend ReadOnly Property CodeCloseTable() As String
             Get
                 Return ResourceManager.GetString("CodeCloseTable", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CodeOpenTable() As String
+        Friend ReadOnly Property CodeOpenTable() As String
             Get
                 Return ResourceManager.GetString("CodeOpenTable", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property Col_Barcod() As String
+        Friend ReadOnly Property Col_Barcod() As String
             Get
                 Return ResourceManager.GetString("Col_Barcod", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property Col_ProdectName() As String
+        Friend ReadOnly Property Col_ProdectName() As String
             Get
                 Return ResourceManager.GetString("Col_ProdectName", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property Column1() As String
+        Friend ReadOnly Property Column1() As String
             Get
                 Return ResourceManager.GetString("Column1", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property Column2() As String
+        Friend ReadOnly Property Column2() As String
             Get
                 Return ResourceManager.GetString("Column2", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property Column4() As String
+        Friend ReadOnly Property Column4() As String
             Get
                 Return ResourceManager.GetString("Column4", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property ComboQty() As String
+        Friend ReadOnly Property ComboQty() As String
             Get
                 Return ResourceManager.GetString("ComboQty", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property ComCategories() As String
+        Friend ReadOnly Property ComCategories() As String
             Get
                 Return ResourceManager.GetString("ComCategories", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CommisionPer() As String
+        Friend ReadOnly Property CommisionPer() As String
             Get
                 Return ResourceManager.GetString("CommisionPer", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CommissionValue() As String
+        Friend ReadOnly Property CommissionValue() As String
             Get
                 Return ResourceManager.GetString("CommissionValue", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CompAdd() As String
+        Friend ReadOnly Property CompAdd() As String
             Get
                 Return ResourceManager.GetString("CompAdd", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CompAName() As String
+        Friend ReadOnly Property CompAName() As String
             Get
                 Return ResourceManager.GetString("CompAName", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CompANameSA() As String
+        Friend ReadOnly Property CompANameSA() As String
             Get
                 Return ResourceManager.GetString("CompANameSA", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property Company() As String
+        Friend ReadOnly Property Company() As String
             Get
                 Return ResourceManager.GetString("Company", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CompanyAcc() As String
+        Friend ReadOnly Property CompanyAcc() As String
             Get
                 Return ResourceManager.GetString("CompanyAcc", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CompanyInfoSetting() As String
+        Friend ReadOnly Property CompanyInfoSetting() As String
             Get
                 Return ResourceManager.GetString("CompanyInfoSetting", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CompanyName() As String
+        Friend ReadOnly Property CompanyName() As String
             Get
                 Return ResourceManager.GetString("CompanyName", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CompanyName1() As String
+        Friend ReadOnly Property CompanyName1() As String
             Get
                 Return ResourceManager.GetString("CompanyName1", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CompanyNo() As String
+        Friend ReadOnly Property CompanyNo() As String
             Get
                 Return ResourceManager.GetString("CompanyNo", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CompanyNote() As String
+        Friend ReadOnly Property CompanyNote() As String
             Get
                 Return ResourceManager.GetString("CompanyNote", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CompanyPercent() As String
+        Friend ReadOnly Property CompanyPercent() As String
             Get
                 Return ResourceManager.GetString("CompanyPercent", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CompanyPhone() As String
+        Friend ReadOnly Property CompanyPhone() As String
             Get
                 Return ResourceManager.GetString("CompanyPhone", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CompEName() As String
+        Friend ReadOnly Property CompEName() As String
             Get
                 Return ResourceManager.GetString("CompEName", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CompID() As String
+        Friend ReadOnly Property CompID() As String
             Get
                 Return ResourceManager.GetString("CompID", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property compInfo() As String
+        Friend ReadOnly Property compInfo() As String
             Get
                 Return ResourceManager.GetString("compInfo", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CompName() As String
+        Friend ReadOnly Property CompName() As String
             Get
                 Return ResourceManager.GetString("CompName", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property ComprehensiveReport() As String
+        Friend ReadOnly Property ComprehensiveReport() As String
             Get
                 Return ResourceManager.GetString("ComprehensiveReport", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property ComputerName() As String
+        Friend ReadOnly Property ComputerName() As String
             Get
                 Return ResourceManager.GetString("ComputerName", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property ComsinValue() As String
+        Friend ReadOnly Property ComsinValue() As String
             Get
                 Return ResourceManager.GetString("ComsinValue", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property Cond() As String
+        Friend ReadOnly Property Cond() As String
             Get
                 Return ResourceManager.GetString("Cond", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property Condition() As String
+        Friend ReadOnly Property Condition() As String
             Get
                 Return ResourceManager.GetString("Condition", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property ConditionName() As String
+        Friend ReadOnly Property ConditionName() As String
             Get
                 Return ResourceManager.GetString("ConditionName", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property ConditionNo() As String
+        Friend ReadOnly Property ConditionNo() As String
             Get
                 Return ResourceManager.GetString("ConditionNo", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CondNo() As String
+        Friend ReadOnly Property CondNo() As String
             Get
                 Return ResourceManager.GetString("CondNo", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property ContactEmail() As String
+        Friend ReadOnly Property ContactEmail() As String
             Get
                 Return ResourceManager.GetString("ContactEmail", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property ContactMobile() As String
+        Friend ReadOnly Property ContactMobile() As String
             Get
                 Return ResourceManager.GetString("ContactMobile", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property ContactSSN() As String
+        Friend ReadOnly Property ContactSSN() As String
             Get
                 Return ResourceManager.GetString("ContactSSN", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property ContractDate() As String
+        Friend ReadOnly Property ContractDate() As String
             Get
                 Return ResourceManager.GetString("ContractDate", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property ContractGroup() As String
+        Friend ReadOnly Property ContractGroup() As String
             Get
                 Return ResourceManager.GetString("ContractGroup", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property ContractValue() As String
+        Friend ReadOnly Property ContractValue() As String
             Get
                 Return ResourceManager.GetString("ContractValue", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property ConversionFactor() As String
+        Friend ReadOnly Property ConversionFactor() As String
             Get
                 Return ResourceManager.GetString("ConversionFactor", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property ConvQty() As String
+        Friend ReadOnly Property ConvQty() As String
             Get
                 Return ResourceManager.GetString("ConvQty", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property ConvUnitName() As String
+        Friend ReadOnly Property ConvUnitName() As String
             Get
                 Return ResourceManager.GetString("ConvUnitName", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CookerReport() As String
+        Friend ReadOnly Property CookerReport() As String
             Get
                 Return ResourceManager.GetString("CookerReport", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property Copies() As String
+        Friend ReadOnly Property Copies() As String
             Get
                 Return ResourceManager.GetString("Copies", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CopiesCount() As String
+        Friend ReadOnly Property CopiesCount() As String
             Get
                 Return ResourceManager.GetString("CopiesCount", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CopyRight() As String
+        Friend ReadOnly Property CopyRight() As String
             Get
                 Return ResourceManager.GetString("CopyRight", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property Cost() As String
+        Friend ReadOnly Property Cost() As String
             Get
                 Return ResourceManager.GetString("Cost", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CostBalance() As String
+        Friend ReadOnly Property CostBalance() As String
             Get
                 Return ResourceManager.GetString("CostBalance", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CostBarcode() As String
+        Friend ReadOnly Property CostBarcode() As String
             Get
                 Return ResourceManager.GetString("CostBarcode", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CostCalc() As String
+        Friend ReadOnly Property CostCalc() As String
             Get
                 Return ResourceManager.GetString("CostCalc", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CostPrice() As String
+        Friend ReadOnly Property CostPrice() As String
             Get
                 Return ResourceManager.GetString("CostPrice", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CostWithOutTax() As String
+        Friend ReadOnly Property CostWithOutTax() As String
             Get
                 Return ResourceManager.GetString("CostWithOutTax", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CountItemAllSales() As String
+        Friend ReadOnly Property CountItemAllSales() As String
             Get
                 Return ResourceManager.GetString("CountItemAllSales", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CountItemInv() As String
+        Friend ReadOnly Property CountItemInv() As String
             Get
                 Return ResourceManager.GetString("CountItemInv", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CountOfAddTable() As String
+        Friend ReadOnly Property CountOfAddTable() As String
             Get
                 Return ResourceManager.GetString("CountOfAddTable", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CountOfCopies() As String
+        Friend ReadOnly Property CountOfCopies() As String
             Get
                 Return ResourceManager.GetString("CountOfCopies", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CountOpenCash() As String
+        Friend ReadOnly Property CountOpenCash() As String
             Get
                 Return ResourceManager.GetString("CountOpenCash", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CountryName() As String
+        Friend ReadOnly Property CountryName() As String
             Get
                 Return ResourceManager.GetString("CountryName", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CreateDate() As String
+        Friend ReadOnly Property CreateDate() As String
             Get
                 Return ResourceManager.GetString("CreateDate", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property Credit() As String
+        Friend ReadOnly Property Credit() As String
             Get
                 Return ResourceManager.GetString("Credit", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property Credit_card() As String
+        Friend ReadOnly Property Credit_card() As String
             Get
                 Return ResourceManager.GetString("Credit card", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CreditAmount() As String
+        Friend ReadOnly Property CreditAmount() As String
             Get
                 Return ResourceManager.GetString("CreditAmount", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CreditCard() As String
+        Friend ReadOnly Property CreditCard() As String
             Get
                 Return ResourceManager.GetString("CreditCard", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property creditCardP() As String
+        Friend ReadOnly Property creditCardP() As String
             Get
                 Return ResourceManager.GetString("creditCardP", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CreditCust() As String
+        Friend ReadOnly Property CreditCust() As String
             Get
                 Return ResourceManager.GetString("CreditCust", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CreditCustomer() As String
+        Friend ReadOnly Property CreditCustomer() As String
             Get
                 Return ResourceManager.GetString("CreditCustomer", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CreditDays() As String
+        Friend ReadOnly Property CreditDays() As String
             Get
                 Return ResourceManager.GetString("CreditDays", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CrediteAmount() As String
+        Friend ReadOnly Property CrediteAmount() As String
             Get
                 Return ResourceManager.GetString("CrediteAmount", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CreditLimit() As String
+        Friend ReadOnly Property CreditLimit() As String
             Get
                 Return ResourceManager.GetString("CreditLimit", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CreditReport() As String
+        Friend ReadOnly Property CreditReport() As String
             Get
                 Return ResourceManager.GetString("CreditReport", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CreditReportA4() As String
+        Friend ReadOnly Property CreditReportA4() As String
             Get
                 Return ResourceManager.GetString("CreditReportA4", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CreditSup() As String
+        Friend ReadOnly Property CreditSup() As String
             Get
                 Return ResourceManager.GetString("CreditSup", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CteditPoints() As String
+        Friend ReadOnly Property CteditPoints() As String
             Get
                 Return ResourceManager.GetString("CteditPoints", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CuntryBorn() As String
+        Friend ReadOnly Property CuntryBorn() As String
             Get
                 Return ResourceManager.GetString("CuntryBorn", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CurancyPointCount() As String
+        Friend ReadOnly Property CurancyPointCount() As String
             Get
                 Return ResourceManager.GetString("CurancyPointCount", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CurencyNo() As String
+        Friend ReadOnly Property CurencyNo() As String
             Get
                 Return ResourceManager.GetString("CurencyNo", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property Curr() As String
+        Friend ReadOnly Property Curr() As String
             Get
                 Return ResourceManager.GetString("Curr", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CurrancyNo() As String
+        Friend ReadOnly Property CurrancyNo() As String
             Get
                 Return ResourceManager.GetString("CurrancyNo", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CurrancySetting() As String
+        Friend ReadOnly Property CurrancySetting() As String
             Get
                 Return ResourceManager.GetString("CurrancySetting", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CurrCollectEnName() As String
+        Friend ReadOnly Property CurrCollectEnName() As String
             Get
                 Return ResourceManager.GetString("CurrCollectEnName", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property Currency() As String
+        Friend ReadOnly Property Currency() As String
             Get
                 Return ResourceManager.GetString("Currency", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property Currency1() As String
+        Friend ReadOnly Property Currency1() As String
             Get
                 Return ResourceManager.GetString("Currency1", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CurrencyCode() As String
+        Friend ReadOnly Property CurrencyCode() As String
             Get
                 Return ResourceManager.GetString("CurrencyCode", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CurrencyLocal() As String
+        Friend ReadOnly Property CurrencyLocal() As String
             Get
                 Return ResourceManager.GetString("CurrencyLocal", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CurrencyName() As String
+        Friend ReadOnly Property CurrencyName() As String
             Get
                 Return ResourceManager.GetString("CurrencyName", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CurrencyValue() As String
+        Friend ReadOnly Property CurrencyValue() As String
             Get
                 Return ResourceManager.GetString("CurrencyValue", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CurrEnName() As String
+        Friend ReadOnly Property CurrEnName() As String
             Get
                 Return ResourceManager.GetString("CurrEnName", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CurrentCount() As String
+        Friend ReadOnly Property CurrentCount() As String
             Get
                 Return ResourceManager.GetString("CurrentCount", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CurrentCounter() As String
+        Friend ReadOnly Property CurrentCounter() As String
             Get
                 Return ResourceManager.GetString("CurrentCounter", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CurrentOdometer() As String
+        Friend ReadOnly Property CurrentOdometer() As String
             Get
                 Return ResourceManager.GetString("CurrentOdometer", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CurrentQnty() As String
+        Friend ReadOnly Property CurrentQnty() As String
             Get
                 Return ResourceManager.GetString("CurrentQnty", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CurrentQty() As String
+        Friend ReadOnly Property CurrentQty() As String
             Get
                 Return ResourceManager.GetString("CurrentQty", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CurrentValue() As String
+        Friend ReadOnly Property CurrentValue() As String
             Get
                 Return ResourceManager.GetString("CurrentValue", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CurrentValue1() As String
+        Friend ReadOnly Property CurrentValue1() As String
             Get
                 Return ResourceManager.GetString("CurrentValue1", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CurReturn1() As String
+        Friend ReadOnly Property CurReturn1() As String
             Get
                 Return ResourceManager.GetString("CurReturn1", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CurReturn2() As String
+        Friend ReadOnly Property CurReturn2() As String
             Get
                 Return ResourceManager.GetString("CurReturn2", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CurrPortEnName() As String
+        Friend ReadOnly Property CurrPortEnName() As String
             Get
                 Return ResourceManager.GetString("CurrPortEnName", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CusLang() As String
+        Friend ReadOnly Property CusLang() As String
             Get
                 Return ResourceManager.GetString("CusLang", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CusPrinter() As String
+        Friend ReadOnly Property CusPrinter() As String
             Get
                 Return ResourceManager.GetString("CusPrinter", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CusReports() As String
+        Friend ReadOnly Property CusReports() As String
             Get
                 Return ResourceManager.GetString("CusReports", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property Cust() As String
+        Friend ReadOnly Property Cust() As String
             Get
                 Return ResourceManager.GetString("Cust", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CustAddress() As String
+        Friend ReadOnly Property CustAddress() As String
             Get
                 Return ResourceManager.GetString("CustAddress", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CustCard() As String
+        Friend ReadOnly Property CustCard() As String
             Get
                 Return ResourceManager.GetString("CustCard", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CustCards() As String
+        Friend ReadOnly Property CustCards() As String
             Get
                 Return ResourceManager.GetString("CustCards", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CustCase() As String
+        Friend ReadOnly Property CustCase() As String
             Get
                 Return ResourceManager.GetString("CustCase", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CustClientIdentifier() As String
+        Friend ReadOnly Property CustClientIdentifier() As String
             Get
                 Return ResourceManager.GetString("CustClientIdentifier", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CustCompNationalNo() As String
+        Friend ReadOnly Property CustCompNationalNo() As String
             Get
                 Return ResourceManager.GetString("CustCompNationalNo", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CustCreditLimit() As String
+        Friend ReadOnly Property CustCreditLimit() As String
             Get
                 Return ResourceManager.GetString("CustCreditLimit", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CustDefine() As String
+        Friend ReadOnly Property CustDefine() As String
             Get
                 Return ResourceManager.GetString("CustDefine", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CustDiscountPer() As String
+        Friend ReadOnly Property CustDiscountPer() As String
             Get
                 Return ResourceManager.GetString("CustDiscountPer", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CustEmail() As String
+        Friend ReadOnly Property CustEmail() As String
             Get
                 Return ResourceManager.GetString("CustEmail", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CustFax() As String
+        Friend ReadOnly Property CustFax() As String
             Get
                 Return ResourceManager.GetString("CustFax", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CustGift() As String
+        Friend ReadOnly Property CustGift() As String
             Get
                 Return ResourceManager.GetString("CustGift", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CustGroup() As String
+        Friend ReadOnly Property CustGroup() As String
             Get
                 Return ResourceManager.GetString("CustGroup", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CustGroupPre() As String
+        Friend ReadOnly Property CustGroupPre() As String
             Get
                 Return ResourceManager.GetString("CustGroupPre", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CustID() As String
+        Friend ReadOnly Property CustID() As String
             Get
                 Return ResourceManager.GetString("CustID", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CustMantinance() As String
+        Friend ReadOnly Property CustMantinance() As String
             Get
                 Return ResourceManager.GetString("CustMantinance", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CustName() As String
+        Friend ReadOnly Property CustName() As String
             Get
                 Return ResourceManager.GetString("CustName", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CustName1() As String
+        Friend ReadOnly Property CustName1() As String
             Get
                 Return ResourceManager.GetString("CustName1", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CustNo() As String
+        Friend ReadOnly Property CustNo() As String
             Get
                 Return ResourceManager.GetString("CustNo", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CustNote() As String
+        Friend ReadOnly Property CustNote() As String
             Get
                 Return ResourceManager.GetString("CustNote", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property Customer() As String
+        Friend ReadOnly Property Customer() As String
             Get
                 Return ResourceManager.GetString("Customer", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CustomerChoose() As String
+        Friend ReadOnly Property CustomerChoose() As String
             Get
                 Return ResourceManager.GetString("CustomerChoose", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CustomerFontSize() As String
+        Friend ReadOnly Property CustomerFontSize() As String
             Get
                 Return ResourceManager.GetString("CustomerFontSize", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CustomerGroup() As String
+        Friend ReadOnly Property CustomerGroup() As String
             Get
                 Return ResourceManager.GetString("CustomerGroup", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CustomerName() As String
+        Friend ReadOnly Property CustomerName() As String
             Get
                 Return ResourceManager.GetString("CustomerName", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CustomerPercent() As String
+        Friend ReadOnly Property CustomerPercent() As String
             Get
                 Return ResourceManager.GetString("CustomerPercent", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property customerSales() As String
+        Friend ReadOnly Property customerSales() As String
             Get
                 Return ResourceManager.GetString("customerSales", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CustomersInfo() As String
+        Friend ReadOnly Property CustomersInfo() As String
             Get
                 Return ResourceManager.GetString("CustomersInfo", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property Customsfees() As String
+        Friend ReadOnly Property Customsfees() As String
             Get
                 Return ResourceManager.GetString("Customsfees", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CustPaymentType() As String
+        Friend ReadOnly Property CustPaymentType() As String
             Get
                 Return ResourceManager.GetString("CustPaymentType", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CustPhone() As String
+        Friend ReadOnly Property CustPhone() As String
             Get
                 Return ResourceManager.GetString("CustPhone", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CustPhonNo() As String
+        Friend ReadOnly Property CustPhonNo() As String
             Get
                 Return ResourceManager.GetString("CustPhonNo", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CustRegisterDate() As String
+        Friend ReadOnly Property CustRegisterDate() As String
             Get
                 Return ResourceManager.GetString("CustRegisterDate", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CustSalePrice() As String
+        Friend ReadOnly Property CustSalePrice() As String
             Get
                 Return ResourceManager.GetString("CustSalePrice", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CustStartContract() As String
+        Friend ReadOnly Property CustStartContract() As String
             Get
                 Return ResourceManager.GetString("CustStartContract", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CustStatus() As String
+        Friend ReadOnly Property CustStatus() As String
             Get
                 Return ResourceManager.GetString("CustStatus", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CustSupplierEmail() As String
+        Friend ReadOnly Property CustSupplierEmail() As String
             Get
                 Return ResourceManager.GetString("CustSupplierEmail", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CustSupplierInfo() As String
+        Friend ReadOnly Property CustSupplierInfo() As String
             Get
                 Return ResourceManager.GetString("CustSupplierInfo", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CustSupplierMobileNo() As String
+        Friend ReadOnly Property CustSupplierMobileNo() As String
             Get
                 Return ResourceManager.GetString("CustSupplierMobileNo", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CustSupplierName() As String
+        Friend ReadOnly Property CustSupplierName() As String
             Get
                 Return ResourceManager.GetString("CustSupplierName", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CustSupplierNationalNo() As String
+        Friend ReadOnly Property CustSupplierNationalNo() As String
             Get
                 Return ResourceManager.GetString("CustSupplierNationalNo", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CustTax() As String
+        Friend ReadOnly Property CustTax() As String
             Get
                 Return ResourceManager.GetString("CustTax", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CustTotalPurchase() As String
+        Friend ReadOnly Property CustTotalPurchase() As String
             Get
                 Return ResourceManager.GetString("CustTotalPurchase", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CustTree() As String
+        Friend ReadOnly Property CustTree() As String
             Get
                 Return ResourceManager.GetString("CustTree", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property Custumer() As String
+        Friend ReadOnly Property Custumer() As String
             Get
                 Return ResourceManager.GetString("Custumer", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CustumerPre() As String
+        Friend ReadOnly Property CustumerPre() As String
             Get
                 Return ResourceManager.GetString("CustumerPre", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property CVV2() As String
+        Friend ReadOnly Property CVV2() As String
             Get
                 Return ResourceManager.GetString("CVV2", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property DAddress() As String
+        Friend ReadOnly Property DAddress() As String
             Get
                 Return ResourceManager.GetString("DAddress", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property DailyReportToSalesProducts() As String
+        Friend ReadOnly Property DailyReportToSalesProducts() As String
             Get
                 Return ResourceManager.GetString("DailyReportToSalesProducts", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property DailyReportTotalSalesByUsers() As String
+        Friend ReadOnly Property DailyReportTotalSalesByUsers() As String
             Get
                 Return ResourceManager.GetString("DailyReportTotalSalesByUsers", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property DatabaseName() As String
+        Friend ReadOnly Property DatabaseName() As String
             Get
                 Return ResourceManager.GetString("DatabaseName", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property DataGridGift() As String
+        Friend ReadOnly Property DataGridGift() As String
             Get
                 Return ResourceManager.GetString("DataGridGift", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property Date1() As String
+        Friend ReadOnly Property Date1() As String
             Get
                 Return ResourceManager.GetString("Date1", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property Date2() As String
+        Friend ReadOnly Property Date2() As String
             Get
                 Return ResourceManager.GetString("Date2", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property DateAction() As String
+        Friend ReadOnly Property DateAction() As String
             Get
                 Return ResourceManager.GetString("DateAction", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property DateBegin() As String
+        Friend ReadOnly Property DateBegin() As String
             Get
                 Return ResourceManager.GetString("DateBegin", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property DateDayCount() As String
+        Friend ReadOnly Property DateDayCount() As String
             Get
                 Return ResourceManager.GetString("DateDayCount", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property DateInv() As String
+        Friend ReadOnly Property DateInv() As String
             Get
                 Return ResourceManager.GetString("DateInv", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property DateNow() As String
+        Friend ReadOnly Property DateNow() As String
             Get
                 Return ResourceManager.GetString("DateNow", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property DatePermiums() As String
+        Friend ReadOnly Property DatePermiums() As String
             Get
                 Return ResourceManager.GetString("DatePermiums", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property DateTomorow() As String
+        Friend ReadOnly Property DateTomorow() As String
             Get
                 Return ResourceManager.GetString("DateTomorow", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property DayChart() As String
+        Friend ReadOnly Property DayChart() As String
             Get
                 Return ResourceManager.GetString("DayChart", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property DayCount() As String
+        Friend ReadOnly Property DayCount() As String
             Get
                 Return ResourceManager.GetString("DayCount", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property DayPreChart() As String
+        Friend ReadOnly Property DayPreChart() As String
             Get
                 Return ResourceManager.GetString("DayPreChart", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property DBName() As String
+        Friend ReadOnly Property DBName() As String
             Get
                 Return ResourceManager.GetString("DBName", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property DbNameSetting() As String
+        Friend ReadOnly Property DbNameSetting() As String
             Get
                 Return ResourceManager.GetString("DbNameSetting", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property DbNm() As String
+        Friend ReadOnly Property DbNm() As String
             Get
                 Return ResourceManager.GetString("DbNm", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property DbPass() As String
+        Friend ReadOnly Property DbPass() As String
             Get
                 Return ResourceManager.GetString("DbPass", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property Debit() As String
+        Friend ReadOnly Property Debit() As String
             Get
                 Return ResourceManager.GetString("Debit", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property DebtCount() As String
+        Friend ReadOnly Property DebtCount() As String
             Get
                 Return ResourceManager.GetString("DebtCount", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property DebtRoof() As String
+        Friend ReadOnly Property DebtRoof() As String
             Get
                 Return ResourceManager.GetString("DebtRoof", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property DeceimalPlaces() As String
+        Friend ReadOnly Property DeceimalPlaces() As String
             Get
                 Return ResourceManager.GetString("DeceimalPlaces", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property DedOfExp() As String
+        Friend ReadOnly Property DedOfExp() As String
             Get
                 Return ResourceManager.GetString("DedOfExp", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property Default1() As String
+        Friend ReadOnly Property Default1() As String
             Get
                 Return ResourceManager.GetString("Default1", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property Defaultinvoice() As String
+        Friend ReadOnly Property Defaultinvoice() As String
             Get
                 Return ResourceManager.GetString("Defaultinvoice", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property DelAouto() As String
+        Friend ReadOnly Property DelAouto() As String
             Get
                 Return ResourceManager.GetString("DelAouto", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property DelaySplash() As String
+        Friend ReadOnly Property DelaySplash() As String
             Get
                 Return ResourceManager.GetString("DelaySplash", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property DelBlack() As String
+        Friend ReadOnly Property DelBlack() As String
             Get
                 Return ResourceManager.GetString("DelBlack", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property DelCasher() As String
+        Friend ReadOnly Property DelCasher() As String
             Get
                 Return ResourceManager.GetString("DelCasher", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property DelegateName() As String
+        Friend ReadOnly Property DelegateName() As String
             Get
                 Return ResourceManager.GetString("DelegateName", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property Delete() As String
+        Friend ReadOnly Property Delete() As String
             Get
                 Return ResourceManager.GetString("Delete", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property DeleteBarcode() As String
+        Friend ReadOnly Property DeleteBarcode() As String
             Get
                 Return ResourceManager.GetString("DeleteBarcode", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property DeleteDisplayScreenImage() As String
+        Friend ReadOnly Property DeleteDisplayScreenImage() As String
             Get
                 Return ResourceManager.GetString("DeleteDisplayScreenImage", resourceCulture)
             End Get
         End Property
-    End Class
+    End Module
 End Namespace
