@@ -842,4 +842,53 @@ Partial Class frmPayment2
 
     End Sub
 
+    Friend WithEvents components As System.ComponentModel.Container
+    Friend WithEvents lbl_Change As System.Windows.Forms.Label
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents lbl_TotalNew As System.Windows.Forms.Label
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents CB_PaymentWay As System.Windows.Forms.CheckBox
+    Friend WithEvents btn_Currency As System.Windows.Forms.CheckBox
+    Friend WithEvents CB_GiftVoucher As System.Windows.Forms.CheckBox
+    Friend WithEvents CB_Cheque As System.Windows.Forms.CheckBox
+    Friend WithEvents CB_Credit As System.Windows.Forms.CheckBox
+    Friend WithEvents CB_TaxFree As System.Windows.Forms.CheckBox
+    Friend WithEvents cbMaster As System.Windows.Forms.CheckBox
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents tbTaxFree As System.Windows.Forms.TextBox
+    Friend WithEvents btnTaxFreeImage As System.Windows.Forms.Button
+    Friend WithEvents lblCheque As System.Windows.Forms.Label
+    Friend WithEvents tbChequeNo As System.Windows.Forms.TextBox
+    Friend WithEvents lblTaxFree As System.Windows.Forms.Label
+    Friend WithEvents lblGiftCard As System.Windows.Forms.Label
+    Friend WithEvents tbGiftNumber As System.Windows.Forms.TextBox
+    Friend WithEvents gvGift As System.Windows.Forms.DataGridView
+    Friend WithEvents BtnCash As System.Windows.Forms.Button
+    Friend WithEvents btnDone As System.Windows.Forms.Button
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents btn_PayBack As System.Windows.Forms.Button
+    Friend WithEvents Button10 As System.Windows.Forms.Button
+    Friend WithEvents button0 As System.Windows.Forms.Button
+    Friend WithEvents buttonc As System.Windows.Forms.Button
+    Friend WithEvents button7 As System.Windows.Forms.Button
+    Friend WithEvents button8 As System.Windows.Forms.Button
+    Friend WithEvents button9 As System.Windows.Forms.Button
+    Friend WithEvents button4 As System.Windows.Forms.Button
+    Friend WithEvents button5 As System.Windows.Forms.Button
+    Friend WithEvents button6 As System.Windows.Forms.Button
+    Friend WithEvents button3 As System.Windows.Forms.Button
+    Friend WithEvents button2 As System.Windows.Forms.Button
+    Friend WithEvents button1 As System.Windows.Forms.Button
+    Friend WithEvents cmdCustomer As System.Windows.Forms.ComboBox
+    Friend WithEvents btn_Wasted As System.Windows.Forms.Button
+    Friend WithEvents btn_Sample As System.Windows.Forms.Button
+    Friend WithEvents btn_StaffMeals As System.Windows.Forms.Button
+    Friend WithEvents btn_ReturnsProduct As System.Windows.Forms.Button
+    Friend WithEvents FlowLayoutPanel1 As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents txtLogoPath As System.Windows.Forms.TextBox
+    Friend WithEvents RB_Takeaway As System.Windows.Forms.RadioButton
+    Friend WithEvents RB_Delivery As System.Windows.Forms.RadioButton
+    Friend WithEvents imgCompay As System.Windows.Forms.PictureBox
 End Class

@@ -998,4 +998,5 @@ Partial Class frm_ProgramSettings
         InitializeComponentPart4()
 
     End Sub
+    Friend WithEvents cmbShowAuntiAnnesReport As System.Windows.Forms.ComboBox
 End Class
