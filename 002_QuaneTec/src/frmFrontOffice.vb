@@ -314,6 +314,103 @@ Partial Public Class frmFrontOffice
     Dim InvoiceHold As Boolean
     Dim CustomerCardNo As String
     Dim IsReplaced As Boolean
+    Public Property ProductPrice As Double
+        Get
+            Return dProductPrice
+        End Get
+        Set(ByVal Value As Double)
+            dProductPrice = Value
+        End Set
+    End Property
+    Public Property ProductPrice2 As Double
+        Get
+            Return dProductPrice2
+        End Get
+        Set(ByVal Value As Double)
+            dProductPrice2 = Value
+        End Set
+    End Property
+    Public Property ProductQuantity As Double
+        Get
+            Return dProductQuantity
+        End Get
+        Set(ByVal Value As Double)
+            dProductQuantity = Value
+        End Set
+    End Property
+    Public Property DiscounPerc As Double
+        Get
+            Return dDiscounPerc
+        End Get
+        Set(ByVal Value As Double)
+            dDiscounPerc = Value
+        End Set
+    End Property
+    Public Property ServicePerc As Double
+        Get
+            Return dServicePerc
+        End Get
+        Set(ByVal Value As Double)
+            dServicePerc = Value
+        End Set
+    End Property
+    Public Property TaxPerc As Double
+        Get
+            Return dTaxPerc
+        End Get
+        Set(ByVal Value As Double)
+            dTaxPerc = Value
+        End Set
+    End Property
+    ' The percentages are fractions: price 100 with discount 0.1 gives a discount of 10.
+    Public ReadOnly Property DiscounValue() As Double
+        Get
+            Return dProductPrice * dDiscounPerc
+        End Get
+    End Property
+    Public ReadOnly Property ServiceValue() As Double
+        Get
+            Return dProductPrice * dServicePerc
+        End Get
+    End Property
+    ' Tax is charged on the price after discount, plus the service.
+    Public ReadOnly Property TaxValue() As Double
+        Get
+            Return (dProductPrice - DiscounValue + ServiceValue) * dTaxPerc
+        End Get
+    End Property
+    Public Property ButtonGroupID() As String
+        Get
+            Return nButtonGroupID
+        End Get
+        Set(ByVal Value As String)
+            nButtonGroupID = Value
+        End Set
+    End Property
+    Public Property ButtonItemID() As String
+        Get
+            Return nButtonItemID
+        End Get
+        Set(ByVal Value As String)
+            nButtonItemID = Value
+        End Set
+    End Property
+    Public Property SelectedRowIndex() As Integer
+        Get
+            Return nSelectedRowIndex
+        End Get
+        Set(ByVal Value As Integer)
+            nSelectedRowIndex = Value
+        End Set
+    End Property
+    Public Property IsReplacePrice As Boolean
+        Get
+            Return IsReplaced
+        End Get
+        Set(ByVal Value As Boolean)
+            IsReplaced = Value
+        End Set
+    End Property
     Dim CustomerPointCount, CustomerPointPayed, ReturnPointValue As Double
     Dim prvOfferQty As Double, prvOfferPrice As Double
     Dim CloseTable As Boolean
