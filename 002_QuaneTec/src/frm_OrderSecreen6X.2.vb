@@ -1,7 +1,7 @@
 Partial Public Class frm_OrderSecreen6X
     Inherits System.Windows.Forms.Form
 
-    Public Sub frmOrderSecreen6_KeyDown(sender As Object, e As KeyEventArgs)
+    Public Sub frmOrderSecreen6_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
 
         Dim Key1 As Keys
         Dim Key2 As Keys

@@ -11,7 +11,7 @@ Partial Public Class frm_OrderSecreen6X
     ''' Works out the business-day window first, then places the form from the screen 6 settings,
     ''' picks the table mode, and loads the first order grid.
     ''' </summary>
-    Private Sub frmOrderSecreen_Load(sender As Object, e As EventArgs)
+    Private Sub frmOrderSecreen_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         ' Both sides are compared as text, which orders correctly only because both are
         ' zero-padded 24-hour "HH:mm:ss". Before StartTime plus 59 seconds the business day began
@@ -147,7 +147,7 @@ Partial Public Class frm_OrderSecreen6X
     ''' Each of the eight slots is updated only while its label is visible. lblTimerN.Text holds the
     ''' order's start time and lblTimerN.Tag its date.
     ''' </summary>
-    Private Sub Timer1_Tick(sender As Object, e As EventArgs)
+    Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
 
         If lblTimeEnd1.Visible = True Then
             If CDate(lblTimer1.Tag) <> Now.Date Then
