@@ -17,6 +17,9 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
     Inherits System.Windows.Forms.Form
 
     Private TotalReturnsValue As Double
+    Private TotalReturnsValueWithTax, TotalReturnCost, TotalRetuensProfit As Double
+    Private arrSetting() As String
+    Private dtProductInformation, dtCustomerCars As DataTable
 
     Friend WithEvents mtbStartDiscount As TextBox
     Friend WithEvents cmdProduct As ComboBox
@@ -281,6 +284,8 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
             lblValueDiff.Visible = True
         End If
     End Sub
+    Public Declare Function ToAscii Lib "User32.dll" (ByVal uVirtKey As Integer, ByVal uScanCode As Integer, ByVal lpbKeyState() As Byte, ByVal lpChar() As Byte, ByVal uFlags As Integer) As Integer
+    Public Declare Function GetKeyboardState Lib "User32.dll" (ByVal pbKeyState() As Byte) As Integer
     Private Function GetAsciiCharacter(ByVal uVirtKey As Integer) As Char
         Dim lpKeyState(255) As Byte
         Dim lpChar(1) As Byte

@@ -247,6 +247,7 @@ Partial Class frm_salesreportmaker
         Me.ErrorProviderTime.SetIconPadding(Me.btn_SalesProductbygroup, CType(resources.GetObject("btn_SalesProductbygroup.IconPadding"), Integer))
         Me.btn_SalesProductbygroup.Name = "btn_SalesProductbygroup"
         Me.btn_SalesProductbygroup.UseVisualStyleBackColor = True
+        Me.btn_ZalveRexReport = New System.Windows.Forms.Button()
         resources.ApplyResources(Me.btn_ZalveRexReport, "btn_ZalveRexReport")
         Me.ErrorProviderTime.SetError(Me.btn_ZalveRexReport, resources.GetString("btn_ZalveRexReport.Error"))
         Me.ErrorProviderTime.SetIconAlignment(Me.btn_ZalveRexReport, CType(resources.GetObject("btn_ZalveRexReport.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))

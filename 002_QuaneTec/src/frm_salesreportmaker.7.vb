@@ -538,6 +538,8 @@ Partial Public Class frm_salesreportmaker
     ''' This converts a virtual key using the current Shift and Caps state. Keys that give no single
     ''' character, such as Shift itself, return Char.MinValue, and the caller still appends it.
     ''' </summary>
+    Public Declare Function ToAscii Lib "User32.dll" (ByVal uVirtKey As Integer, ByVal uScanCode As Integer, ByVal lpbKeyState() As Byte, ByVal lpChar() As Byte, ByVal uFlags As Integer) As Integer
+    Public Declare Function GetKeyboardState Lib "User32.dll" (ByVal pbKeyState() As Byte) As Integer
     Private Function GetAsciiCharacter(uVirtKey As Integer) As Char
         Dim lpbKeyState(0 To 255) As Byte
         GetKeyboardState(lpbKeyState)

@@ -1207,4 +1207,5 @@ Partial Class frm_salesreportmaker
     Friend WithEvents GroupBox8 As System.Windows.Forms.GroupBox
     Friend WithEvents BackgroundWorker1 As System.ComponentModel.BackgroundWorker
     Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents btn_ZalveRexReport As System.Windows.Forms.Button
 End Class

@@ -31,6 +31,18 @@ Partial Public Class frm_salesreportmaker
     Dim SelectedRowIndex As Integer
     Dim SelectedItemIndexInGVSlave As Integer
     Dim TotalReturnsValueWithTax As Double
+    Dim TotalReturnCost, TotalRetuensProfit As Double
+    Dim TotalReturnsAmericanValue, TotalReturnsAmericanValueWithTax As Double
+    Dim SumCashMulti As Double
+    Dim dtMasterReturnProd, dtSlaveReturnProd, dtMasterStaff As DataTable
+    Dim dtSlaveStaff As New DataTable
+    Dim dtreturn1 As DataTable
+    Dim CurrentReturnInv, CurrentReturnMaster As Integer
+    Dim keyDownStrting As String = ""
+    ' The most-sold report of the server: its tables, the outlet and branch notes and the selected item.
+    Dim DtSales, DtSalesByDate, DtSalesHours As DataTable
+    Dim _OutletID As String = "", _BranchID As String = ""
+    Dim _BarcoeSales As String = "", _Itemcode As String = "", _Description As String = "", _unit_price As String = ""
 
     Dim dtMasterinvoiceBranches As DataTable
     ''' <summary>
