@@ -61,6 +61,18 @@ Partial Public Class frmPayment2
     Public ParDeliveryValue As Double = 0
     Public PrintToA4 As Boolean = False
     Public CustomerPointCount As Double = 0
+    ' What the sales screen reads back after the payment, as frmPayment holds it.
+    Public ExpDate As String
+    Public GiftValue As String
+    Public CashierID As Short
+    Public iOrder_Type_No As Integer
+    Public returnVlue As Double
+    Public SelectedValueCustomerCombo As Integer
+    Public CardType As String
+    Public CustomerCardNo As String
+    Public CustomerPointPayed As Double = 0
+    Public ReturnPointValue As Double = 0
+    Public DriverName As String
     Private FromTable As Boolean
     Private SelectDelavery As Boolean
     Public ComInfo As Integer = 0
