@@ -76,7 +76,7 @@ Partial Public Class Frm_PurchaseGalvazo
 
                 Dim mocktran As New ValroNex.Transaction(ConnectionString, ConnectionStringAccount)
 
-                mocktran.TransactionVoucher(txtTransNo.Text)
+                mocktran.TransactionVoucher(txtTransNo.Text, CompID, LocalBranchNo)
                 If AddNewRecord Then
                     'لو مش بتعدل مش هيعمل
                     lblChangeValue.Visible = True

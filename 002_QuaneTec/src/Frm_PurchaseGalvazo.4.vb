@@ -3,8 +3,6 @@ Imports POSBuissnes
 Partial Public Class Frm_PurchaseGalvazo
     Inherits System.Windows.Forms.Form
 
-    Public Property SelectedRowIndex() As Integer
-
     Private WithEvents tbSupplierInvoiceNumber As System.Windows.Forms.TextBox
 
     Private Sub IncreaseTheQuantity_Click(sender As Object, e As EventArgs)

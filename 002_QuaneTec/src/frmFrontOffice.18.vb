@@ -110,7 +110,7 @@ Partial Public Class frmFrontOffice
                                     Dim info1 As String = srreader.ReadLine()
                                     srreader.Close()
                                     If CInt(info1) = 1 Then
-                                        CreateItemOfAlterAndAddToPanel()
+                                        CreateItemOfAlterAndAddToPanel(dtsAllTable.Tables(0).Rows(e.RowIndex).Item("Barcode"))
                                     ElseIf arrSetting(96) = 0 Then
                                         CreateItemOfGroupAndAddToPanel()
                                     End If

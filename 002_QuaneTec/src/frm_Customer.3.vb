@@ -71,8 +71,6 @@ Partial Public Class frm_Customer
         Me.Close()
     End Sub
 
-    Public Property Result As Integer
-
     ''' <summary>
     ''' Runs only in call-centre mode. When BranchStatus is False, the branch is not contacted and
     ''' _LocalOrder is set to True straight away.

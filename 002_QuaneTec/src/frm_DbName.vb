@@ -99,7 +99,7 @@ Public Class frm_DbName
                             End If
                             Dim PublicIP = POSBuissnes.PointOfSales.Get_PublicIPAddress
 
-                            Dim insertData As Boolean = POSBuissnes.Branchs.InsertData(Activation, DbName, DeviceUserName, POSBuissnes.CSModule.get_EncrptMyCs(PublicIP))
+                            Dim insertData As Boolean = POSBuissnes.Branchs.InsertData(Activation, DbName, DeviceUserName, POSBuissnes.CSModule.EncrptMyCs(PublicIP))
                             Try
                                 Try
 
@@ -188,7 +188,7 @@ Public Class frm_DbName
             End If
 
             Dim myCs = "Data Source=" & ServerName & ";User Id=" + "sa" + ";Password=" & ServerPWD & ";Asynchronous Processing=true;Connect Timeout=45;Initial Catalog=" & DBName & ";"
-            My.Computer.FileSystem.WriteAllText(Directory.GetCurrentDirectory() & "\Cs.txt", POSBuissnes.CSModule.get_EncrptMyCs(myCs), True) 'here we are writing the text to file
+            My.Computer.FileSystem.WriteAllText(Directory.GetCurrentDirectory() & "\Cs.txt", POSBuissnes.CSModule.EncrptMyCs(myCs), True) 'here we are writing the text to file
 
         Catch ex As Exception
             Debug.Print(ex.Message)
@@ -207,7 +207,7 @@ Public Class frm_DbName
                 End If
 
                 Dim CsText = "Server=(LocalDB)\MSSQLLocalDB;Integrated Security=true;AttachDbFileName=" & MassMdfPath
-                My.Computer.FileSystem.WriteAllText(Directory.GetCurrentDirectory() & "\Cs.txt", POSBuissnes.CSModule.get_EncrptMyCs(CsText), True)
+                My.Computer.FileSystem.WriteAllText(Directory.GetCurrentDirectory() & "\Cs.txt", POSBuissnes.CSModule.EncrptMyCs(CsText), True)
             Else
                 Return False
             End If

@@ -29,7 +29,6 @@ Partial Public Class frm_OrderSecreen5X
     Private connetionString As String
     Private connection As SqlClient.SqlConnection
     Private adapter As SqlClient.SqlDataAdapter
-    Private MaxAllRow As Integer
     Private KeyStr As String
     Private Key1Str As String
     Private Key2Str As String

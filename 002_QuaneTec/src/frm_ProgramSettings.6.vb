@@ -55,7 +55,7 @@ Partial Public Class frm_ProgramSettings
             CheckTitle = " *** " & IIf(IsDBNull(dtSelectCheck.Rows(itr).Item("Bank_No")), "", dtSelectCheck.Rows(itr).Item("Bank_No")) & "_" & IIf(IsDBNull(dtSelectCheck.Rows(itr).Item("Check_No")), "", dtSelectCheck.Rows(itr).Item("Check_No")) & " " & " :تاريخ الاستحقاق" & IIf(IsDBNull(dtSelectCheck.Rows(itr).Item("Check_Date")), "", dtSelectCheck.Rows(itr).Item("Check_Date")) & " *** "
 
             If dtSelectCheck.Rows(itr).Item("Pymnt_Vouch_Type") <> 2 Then
-                TRANSVC.TransVoucher(dtSelectCheck.Rows(itr).Item("Pymnt_Vouch_ID"), dtSelectCheck.Rows(itr).Item("Pymnt_Vouch_Date"), dtSelectCheck.Rows(itr).Item("Pymnt_Vouch_Val"), dtSelectCheck.Rows(itr).Item("Pymnt_Vouch_Type"), 1, supl_acc_, CheckAcc, dtSelectCheck.Rows(itr).Item("Statment"), CheckTitle)
+                TRANSVC.TransVoucher(dtSelectCheck.Rows(itr).Item("Pymnt_Vouch_ID"), dtSelectCheck.Rows(itr).Item("Pymnt_Vouch_Date"), dtSelectCheck.Rows(itr).Item("Pymnt_Vouch_Val"), dtSelectCheck.Rows(itr).Item("Pymnt_Vouch_Type"), 1, supl_acc_, CheckAcc, dtSelectCheck.Rows(itr).Item("Statment"), CheckTitle, CompID, LocalBranchNo)
             End If
         Next
 
@@ -85,7 +85,7 @@ Partial Public Class frm_ProgramSettings
         ElseIf result = DialogResult.Yes Then
             For i = 0 To dtSupplier.Rows.Count - 1
 
-                If bool = TRANSVC.TransferSupplier(dtSupplier.Rows(i).Item("Sup_ID")) Then
+                If bool = TRANSVC.TransferSupplier(dtSupplier.Rows(i).Item("Sup_ID"), CompID, LocalBranchNo) Then
                     count = count + 1
                 End If
             Next
@@ -182,7 +182,7 @@ Partial Public Class frm_ProgramSettings
                     MsgBox("1111")
                 End If
 
-                bool = TRANSVC.TransactionVoucherBtweenDate(dtSelectPurchase.Rows(i).Item("Purchase_No"))
+                bool = TRANSVC.TransactionVoucherBtweenDate(dtSelectPurchase.Rows(i).Item("Purchase_No"), CompID, LocalBranchNo)
                 If bool = True Then
                     count = count + 1
                     lbl_PurchaseTrans.Text = count
