@@ -18,7 +18,7 @@ Partial Public Class Frm_PurchaseGalvazo
     ''' With rows in the grid this parks the invoice under a hold number and clears the screen. With
     ''' an empty grid it restores a parked invoice and rebuilds each line's discount, tax and total.
     ''' </summary>
-    Private Sub btnHold_Click(sender As Object, e As EventArgs) Handles btnHold.Click
+    Private Sub btnHold_Click(sender As Object, e As EventArgs) Handles btn_Hold.Click
         lblChange.Visible = False
         lblChangeValue.Visible = False
 

@@ -668,12 +668,12 @@ LL:
                         Me.dtsAllTable.Tables(0).Rows(num).Item("SalePrice") = ProductPrice
                         Me.dtsAllTable.Tables(0).Rows(num).Item("P2") = ProductPrice2
                         Me.dtsAllTable.Tables(0).Rows(num).Item("IsReplP1P2") = IsReplacePrice
-                        Me.sItemName = Me.dtsAllTable.Tables(0).Rows(num).Item("ItemName")
+                        sItemName = Me.dtsAllTable.Tables(0).Rows(num).Item("ItemName")
                         Me.dtsAllTable.Tables(0).Rows(num).Item("Tax") = TaxPerc
                         Me.dtsAllTable.Tables(0).Rows(num).Item("Discount") = DiscounPerc
                         Me.dtsAllTable.Tables(0).Rows(num).Item("Services") = ServicePerc
                         Me.dtsAllTable.Tables(0).Rows(num).Item("DiscountV") = DiscounValue
-                        Me.sItemName = Me.dtsAllTable.Tables(0).Rows(num).Item("ItemName")
+                        sItemName = Me.dtsAllTable.Tables(0).Rows(num).Item("ItemName")
                         Me.dtsAllTable.Tables(0).Rows(num).Item("Unit_No") = dtInformation(0).Item("P_Unit_No")
                         If nR_ID <> -1 Then
                             Me.dtsAllTable.Tables(0).Rows(num).Item("ServicesV") = ServiceValue

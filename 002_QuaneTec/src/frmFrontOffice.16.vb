@@ -299,7 +299,7 @@ Partial Public Class frmFrontOffice
                                     ' A failed offer lookup is ignored, and the offer columns of
                                     ' this row are not set.
                                     Try
-                                        dtSelectedOffers = Offer.SelectOfferForItemNew(dtSlaveHoldtable(i)("Item_Barcode"), CompID, LocalBranchNo)
+                                        dtSelectedOffers = POSBuissnes.Offer.SelectOfferForItemNew(dtSlaveHoldtable(i)("Item_Barcode"), CompID, LocalBranchNo)
                                         If dtSelectedOffers.Rows.Count > 0 Then
                                             drAllItemsHoldForPanding("OfferQty") = dtSelectedOffers.Rows(0)("OfferQty")
                                             drAllItemsHoldForPanding("OfferPrice") = dtSelectedOffers.Rows(0)("OfferPrice")

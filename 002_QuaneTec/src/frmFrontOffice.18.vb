@@ -46,7 +46,7 @@ Partial Public Class frmFrontOffice
         ' On a header click e.RowIndex is -1 and the grid indexer throws. The empty catch leaves
         ' dtOfferissue empty, so the check below is skipped; the same happens on any lookup
         ' failure.
-        dtOfferissue = Offer.SelectOfferForItemNew(nformationOFOrdersGV.Rows(e.RowIndex).Cells("Barcodee").Value, CompID, LocalBranchNo)
+        dtOfferissue = POSBuissnes.Offer.SelectOfferForItemNew(nformationOFOrdersGV.Rows(e.RowIndex).Cells("Barcodee").Value, CompID, LocalBranchNo)
         Catch ex As Exception
         End Try
         If dtOfferissue.Rows.Count > 0 Then
@@ -492,7 +492,7 @@ Partial Public Class frmFrontOffice
                                         Dim Re_Offerexpect As Integer
                                         Dim dtItemOffer As New DataTable
                                         Try
-                                            dtItemOffer = Offer.SelectOfferForItemNew(dtsAllTable.Tables(0).Rows(e.RowIndex).Item("Barcode").ToString, CompID, LocalBranchNo)
+                                            dtItemOffer = POSBuissnes.Offer.SelectOfferForItemNew(dtsAllTable.Tables(0).Rows(e.RowIndex).Item("Barcode").ToString, CompID, LocalBranchNo)
                                         Catch ex As Exception
 
                                         End Try
@@ -550,7 +550,7 @@ Partial Public Class frmFrontOffice
                                                 ' With no item offer, an active sale offer sets
                                                 ' TypePrice to 2 and records P_Price2 as the offer
                                                 ' price. ProductPrice keeps its previous value.
-                                                dtItemOffer = Offer.SelectActiveSaleOffer(CompID, LocalBranchNo)
+                                                dtItemOffer = POSBuissnes.Offer.SelectActiveSaleOffer(CompID, LocalBranchNo)
                                             Catch ex As Exception
 
                                             End Try
@@ -630,7 +630,7 @@ Partial Public Class frmFrontOffice
 
                                     Dim dtItemOffer As New DataTable
                                     Try
-                                        dtItemOffer = Offer.SelectOfferForItemNew(dtsAllTable.Tables(0).Rows(e.RowIndex).Item("Barcode").ToString, CompID, LocalBranchNo)
+                                        dtItemOffer = POSBuissnes.Offer.SelectOfferForItemNew(dtsAllTable.Tables(0).Rows(e.RowIndex).Item("Barcode").ToString, CompID, LocalBranchNo)
                                     Catch ex As Exception
 
                                     End Try
@@ -686,7 +686,7 @@ Partial Public Class frmFrontOffice
                                             ' Same sale-offer fallback as in return mode:
                                             ' TypePrice 2 with P_Price2 as the offer price, and
                                             ' ProductPrice unchanged.
-                                            dtItemOffer = Offer.SelectActiveSaleOffer(CompID, LocalBranchNo)
+                                            dtItemOffer = POSBuissnes.Offer.SelectActiveSaleOffer(CompID, LocalBranchNo)
                                         Catch ex As Exception
 
                                         End Try

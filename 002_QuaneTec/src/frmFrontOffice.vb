@@ -641,6 +641,7 @@ Partial Public Class frmFrontOffice
     ''' </summary>
     Dim UpDownNumX, UpDownNumY As Short
     Public MouseDepressed As Boolean
+    Public SourceInvoiceFromRePrint As Boolean
     Dim flowPanelPoint As Point
     Dim TimeStartSeconds As Integer
     Dim TimeMoveSeconds As Date

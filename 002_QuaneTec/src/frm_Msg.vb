@@ -14,6 +14,9 @@ Public Class frm_Msg
 
     End Sub
     Private StartTime
+    Public Enum msgTypes
+        Information = 0
+    End Enum
     Public Sub New(ByVal Msg As String, Optional ByVal ShowCancelBtn As Boolean = False, Optional _StartTime As Integer = 0)
         ' This call is required by the designer.
         SharedFunction.ChangeLayoutLanguage()

@@ -17,7 +17,7 @@ Public Class frm_Offers
         ' The root's Tag is 0. Each child's Tag holds column 0 of its row as a string.
         Dim TreeNode1 As New TreeNode(ChangeMessages("Offers"))
         TreeNode1.Tag = 0
-        Dim DT As DataTable = Offer.SelectOffer(CompID, LocalBranchNo)
+        Dim DT As DataTable = POSBuissnes.Offer.SelectOffer(CompID, LocalBranchNo)
         For index As Integer = 0 To DT.Rows.Count - 1
             ' Column 1 is shown for the Arabic interface and column 2 for any other.
             If InterfaceLanguage = InterfaceArabic Then
@@ -36,7 +36,7 @@ Public Class frm_Offers
     Private Sub TreeMainCategory_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeOffers.AfterSelect
         ' The root node's Tag is 0, so this lookup also runs when the root is picked. The level
         ' check below decides what the screen shows.
-        Dim dt As DataTable = Offer.selectOffer_ByID(TreeOffers.SelectedNode.Tag, CompID, LocalBranchNo)
+        Dim dt As DataTable = POSBuissnes.Offer.selectOffer_ByID(TreeOffers.SelectedNode.Tag, CompID, LocalBranchNo)
         If TreeOffers.SelectedNode.Level = 0 Then
             txtOfferNo.Clear()
             ClearComponetns()
@@ -69,7 +69,7 @@ Public Class frm_Offers
         ' The next offer number is the branch maximum plus one, so a maximum of 7 gives 8. An
         ' empty result gives 0 from Val, so the first number is 1. Setting it fires the lookup,
         ' which finds no row and clears the fields.
-        txtOfferNo.Text = Val(Offer.GetMaxOfferNo(CompID, LocalBranchNo)) + 1
+        txtOfferNo.Text = Val(POSBuissnes.Offer.GetMaxOfferNo(CompID, LocalBranchNo)) + 1
         txtOfferNo.SelectAll()
     End Sub
     Private Sub btnUpdate_Click(sender As Object, e As EventArgs) Handles btn_StripUpdate.Click
@@ -119,7 +119,7 @@ Public Class frm_Offers
         If Validation() = True Then Exit Sub
         ' The checkbox value goes in the same argument slot that the lookup reads back from the
         ' Effective column.
-        Dim ERR_NO As Integer = Offer.Offer_Insert(txtOfferNo.Text, CB_NonActive.Checked, True, txtOfferADesc.Text, txtOfferEDesc.Text, dtpFromDate.Value, dtpToDate.Value, dtpFromTime.Value, dtpToTime.Value, "", "", CompID, LocalBranchNo)
+        Dim ERR_NO As Integer = POSBuissnes.Offer.Offer_Insert(txtOfferNo.Text, CB_NonActive.Checked, True, txtOfferADesc.Text, txtOfferEDesc.Text, dtpFromDate.Value, dtpToDate.Value, dtpFromTime.Value, dtpToTime.Value, "", "", CompID, LocalBranchNo)
         ' 0 is success. -1 and 1 both show the name-in-use message and keep the form in edit mode.
         If ERR_NO = 0 Then
             Dim i As New frm_Msg(ChangeMessages("SavedSuccessfully"), False, 0)
@@ -143,7 +143,7 @@ Public Class frm_Offers
         ' The second button, No, is the default.
         Dim Message2 As MsgBoxResult = MessageBox.Show(ChangeMessages("AreYouSureYouWantToUpdateInformation"), "EditRecord", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
         If Message2 = MsgBoxResult.Yes Then
-            Offer.Offer_Update(txtOfferNo.Text, CB_NonActive.Checked, True, txtOfferADesc.Text, txtOfferEDesc.Text, dtpFromDate.Value, dtpToDate.Value, dtpFromTime.Value, dtpToTime.Value, "", "", CompID, LocalBranchNo)
+            POSBuissnes.Offer.Offer_Update(txtOfferNo.Text, CB_NonActive.Checked, True, txtOfferADesc.Text, txtOfferEDesc.Text, dtpFromDate.Value, dtpToDate.Value, dtpFromTime.Value, dtpToTime.Value, "", "", CompID, LocalBranchNo)
             Dim F As New frm_Msg(ChangeMessages("UpdateSuccessfully"), False, 0)
             F.ShowDialog()
             ClearComponetns()
@@ -159,8 +159,8 @@ Public Class frm_Offers
             Dim Message2 As MsgBoxResult = MessageBox.Show(ChangeMessages("AreyousureyouwanttoDelete"), ChangeMessages("DeleteRecord"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
             If Message2 = MsgBoxResult.Yes Then
                 ' The offer is deleted only when CheckOfferUsed returns 0.
-                If Offer.CheckOfferUsed(Val(txtOfferNo.Text), CompID, LocalBranchNo) = 0 Then
-                    Offer.Offer_Delete(Val(txtOfferNo.Text), CompID, LocalBranchNo)
+                If POSBuissnes.Offer.CheckOfferUsed(Val(txtOfferNo.Text), CompID, LocalBranchNo) = 0 Then
+                    POSBuissnes.Offer.Offer_Delete(Val(txtOfferNo.Text), CompID, LocalBranchNo)
                     Dim f As New frm_Msg(ChangeMessages("DeleteSuccessfully"), False, 0)
                     f.ShowDialog()
                     ClearComponetns()
@@ -261,7 +261,7 @@ Public Class frm_Offers
         End Select
     End Sub
     Private Sub txtCatNo_TextChanged(sender As Object, e As EventArgs) Handles txtOfferNo.TextChanged
-        Dim dt As DataTable = Offer.selectOffer_ByID(Val(txtOfferNo.Text), CompID, LocalBranchNo)
+        Dim dt As DataTable = POSBuissnes.Offer.selectOffer_ByID(Val(txtOfferNo.Text), CompID, LocalBranchNo)
         If dt.Rows.Count > 0 Then
             ' The Effective text is converted to Boolean by Visual Basic, so it must be "True" or
             ' "False" or a number.

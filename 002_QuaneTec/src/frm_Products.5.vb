@@ -231,6 +231,7 @@ Partial Public Class frm_Products
     End Sub
     Public Property IsPurchases As Boolean
     Public Property PurBarcode As String
+    Public Property IsAddNew As Boolean
     Private Sub btnSave_Click(sender As System.Object, e As System.EventArgs)
         Dim f_msg As frm_Msg
         Dim objfrm As frm_Payment

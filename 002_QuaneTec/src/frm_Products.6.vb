@@ -21,7 +21,7 @@ Partial Public Class frm_Products
 		Dim _SavePrice2 As Double
 		Dim _SavePrice3 As Double
 		Dim _Result As Integer
-		Dim Flavors As New Flavors
+		Dim Flavors As New POSBuissnes.Flavors
 
 		' Validation returns True when a check fails. It has already shown the message and focused
 		' the field.

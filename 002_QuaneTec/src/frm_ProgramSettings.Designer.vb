@@ -999,4 +999,5 @@ Partial Class frm_ProgramSettings
 
     End Sub
     Friend WithEvents cmbShowAuntiAnnesReport As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbBalanceComPort As System.Windows.Forms.ComboBox
 End Class
