@@ -272,7 +272,7 @@ Partial Public Class frmFrontOffice
     Public keyDownStrting2 As String
     Dim PressF5 As Boolean
     Dim IsZeroPrice As Boolean
-    Dim mypath As DirectoryInfo, RunPahe As DirectoryInfo
+    Dim mypath As New DirectoryInfo(IO.Path.Combine(Environment.CurrentDirectory, "..")), RunPahe As New DirectoryInfo(IO.Path.Combine(Environment.CurrentDirectory, "."))
     ''' <summary>
     ''' All nine are Integer, because the As clause applies to every name in the list. As fields,
     ''' their values persist between calls and are shared by every method that uses them, so two

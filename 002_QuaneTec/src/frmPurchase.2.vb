@@ -327,7 +327,7 @@ Partial Public Class frmPurchase
     ''' Tax is cleared on the rows first, so the recalculation that follows picks up the zeroed tax.
     ''' </summary>
     Private Sub TaxFree()
-        ResetTaxFree(dtsAllTable.Tables(0))
+        POSBuissnes.Rest.ResetTaxFree(dtsAllTable.Tables(0))
         MoneyRequired()
     End Sub
 #End Region

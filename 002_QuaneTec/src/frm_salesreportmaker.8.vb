@@ -539,7 +539,7 @@ Partial Public Class frm_salesreportmaker
 
         ' The refresh runs after the dates, times and totals above have been set, so it sees the
         ' new range.
-        BRefresh_Click(sender, e)
+        btnRefresh_Click(sender, e)
     End Sub
 
 #End Region

@@ -105,7 +105,7 @@ Partial Public Class frm_salesreportmaker
         ' With CallCenter other than 1, the regular refresh runs and the branch logic below is
         ' skipped.
         If CallCenter <> 1 Then
-            BRefresh_Click(sender, e)
+            btnRefresh_Click(sender, e)
         Else
             txtTotalCost.Text = FormatDecimals
             lblExpenses.Text = FormatDecimals
