@@ -642,6 +642,12 @@ Partial Public Class frmFrontOffice
     Dim UpDownNumX, UpDownNumY As Short
     Public MouseDepressed As Boolean
     Public SourceInvoiceFromRePrint As Boolean
+    ' The hold table of the current sale (a retrieved or split one) and the invoice being edited.
+    Dim TableNoFromRetrieve As Integer, OldHoldNO As Integer = -1, OldhVisitorNo As Integer = -1, btnPrintProfoma As Integer
+    Dim IsSplitAndMarge As Boolean
+    Dim EditInvoiceNo As Integer
+    Dim BarCodeFirst As String
+    Dim LineNo As Integer
     Dim flowPanelPoint As Point
     Dim TimeStartSeconds As Integer
     Dim TimeMoveSeconds As Date
