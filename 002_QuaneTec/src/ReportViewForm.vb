@@ -5,7 +5,7 @@ Public Class ReportViewForm
     ''' Assigning a DataTable binds the report to the viewer for on-screen preview; nothing is
     ''' printed.
     ''' </summary>
-    Public WriteOnly Property PrintPreview(ByVal ReportName As String, Optional ByVal StartDate As String = "", Optional ByVal EndDate As String = "", Optional ByVal StartTime As String = "", Optional ByVal EndTime As String = "") As DataTable
+    Default Public WriteOnly Property PrintPreview(ByVal ReportName As String, Optional ByVal StartDate As String = "", Optional ByVal EndDate As String = "", Optional ByVal StartTime As String = "", Optional ByVal EndTime As String = "") As DataTable
 
 
         Set(ByVal value As DataTable)

@@ -2,7 +2,6 @@ Imports System.Data.SqlClient
 Imports System.Drawing.Imaging
 Imports System.Media
 Imports System.Web
-Imports Interop
 Imports QuaneTec.modGame
 Imports Microsoft.VisualBasic.ApplicationServices
 Imports Newtonsoft.Json

@@ -126,7 +126,7 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
 
             ' The end bound is the current minute plus one, e.g. 14:05 gives 14:06. Only its time
             ' part is used later.
-            Dim EndTime As Date = DateAdd(DateInterval.Minute, 1, Date.Now.ToString("MM/dd/yyyy HH:mm:ss").Substring(11, 5))
+            Dim EndTime As Date = DateAdd(DateInterval.Minute, 1, CDate(Date.Now.ToString("MM/dd/yyyy HH:mm:ss").Substring(11, 5)))
             Try
                 Dim dt2 As DataTable = POSBuissnes.UserInOut.GetLastUserOut(dtpEndDate.Value, 1).Tables(0)
                 If dt2.Rows.Count > 0 Then
