@@ -26,7 +26,9 @@ Public Class WizardDatabase
         ' The same connection string as the wizard's CreateCSFile.
         Dim cs = "Data Source=" & Server & ";User Id=sa;Password=pos;Connect Timeout=45;Initial Catalog=" & Name & ";"
         File.WriteAllText(Path.Combine(Folder, "CS.txt"), SharedModule.Encrypt(cs))
-        DataInserted = BranchsData.InsertData("superdemo", Name, "till1", "")
+        DataInserted = BranchsData.InsertData("superdemo", Name, Net.Dns.GetHostName(), "")
+        PointOfSalesData.DeletePoints_Informations(1, 1)
+        PointOfSalesData.AddPoints_Informations("1", "Pos1", "Pos1", 1, Net.Dns.GetHostName(), Net.Dns.GetHostName(), "", "", "", "", "", 1)
     End Sub
 
     Public Function Scalar(sql As String) As Object
@@ -65,6 +67,9 @@ Public Class SchemaTests
         Assert.Equal("0", settings(263))
         Assert.Equal(db.Name, db.Scalar("SELECT CompNote FROM Branchs WHERE LocalBranch = 1"))
         Assert.Equal(0, CInt(db.Scalar("SELECT COUNT(*) FROM AuthorityToUseTheProgram")))
+        ' The login screen lists the first user of this computer's point; its password is 1.
+        Assert.Equal("admin", UserData.SelectAll_UserInformations(1, 1).Tables(0).Rows(0)("User_Login_Name"))
+        Assert.Equal(1, UserData.SelectUserInformations_ByIDAndPassword(1, "1", 1, 1).Tables(0).Rows.Count)
     End Sub
 
     <Fact>

@@ -169,9 +169,9 @@ CREATE TABLE [dbo].[AccountDetail] (
 GO
 CREATE TABLE [dbo].[AccountIntegration] (
     [BoxAccount] nvarchar(450) NULL,
-    [BranchID] int NULL DEFAULT 0,
-    [CompanyID] int NULL DEFAULT 0,
-    [CompID] int NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 1,
+    [CompanyID] int NULL DEFAULT 1,
+    [CompID] int NULL DEFAULT 1,
     [PurchasesAccount] nvarchar(450) NULL,
     [ReturnPurchasesAccount] nvarchar(450) NULL,
     [ReturnSalesAccount] nvarchar(450) NULL,
@@ -181,7 +181,7 @@ CREATE TABLE [dbo].[AccountIntegration] (
 GO
 CREATE TABLE [dbo].[ActionAccount] (
     [BranchID] int NULL DEFAULT 0,
-    [CompanyID] int NULL DEFAULT 0,
+    [CompanyID] int NULL DEFAULT 1,
     [CompID] int NULL DEFAULT 0,
     [Total] float NULL DEFAULT 0,
     [Vo_Date] datetime NULL,
@@ -218,8 +218,8 @@ CREATE TABLE [dbo].[Additional_Barcode] (
 GO
 CREATE TABLE [dbo].[AlternativeBarcode] (
     [AlternativeBarcode] nvarchar(255) NULL,
-    [BranchID] int NULL DEFAULT 0,
-    [CompID] int NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 1,
+    [CompID] int NULL DEFAULT 1,
     [ItemBarcode] nvarchar(255) NULL
 );
 GO
@@ -410,8 +410,8 @@ CREATE TABLE [dbo].[Company_Informations] (
     [Start_WorkDate] datetime NULL,
     [Tax_Date] datetime NULL,
     [Tax_Number] nvarchar(255) NULL,
-    [CompID] int NULL DEFAULT 0,
-    [BranchID] int NULL DEFAULT 0
+    [CompID] int NULL DEFAULT 1,
+    [BranchID] int NULL DEFAULT 1
 );
 GO
 CREATE TABLE [dbo].[CompanyAcc] (
@@ -663,9 +663,9 @@ CREATE TABLE [dbo].[DispatchAvailable] (
 );
 GO
 CREATE TABLE [dbo].[DriverDispatch] (
-    [BranchID] int NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 1,
     [Cashier_No] int NULL DEFAULT 0,
-    [CompID] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 1,
     [CustID] int NULL DEFAULT 0,
     [CustName] nvarchar(255) NULL,
     [D_Address] nvarchar(255) NULL,
@@ -746,10 +746,10 @@ CREATE TABLE [dbo].[FTP] (
 );
 GO
 CREATE TABLE [dbo].[Gift_Voucher] (
-    [BranchID] int NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 1,
     [Cashier_Name] nvarchar(255) NULL,
     [cheque_No] nvarchar(255) NULL,
-    [CompID] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 1,
     [Create_Date] datetime NULL,
     [CurrentValue] float NULL DEFAULT 0,
     [Customer_No] int NULL DEFAULT 0,
@@ -837,8 +837,8 @@ CREATE TABLE [dbo].[MaintenceCost] (
 GO
 CREATE TABLE [dbo].[MasterInvoice] (
     [Branch_No] int NULL DEFAULT 0,
-    [BranchID] int NULL DEFAULT 0,
-    [BranchNo] int NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 1,
+    [BranchNo] int NULL DEFAULT 1,
     [BrnchID] int NULL DEFAULT 0,
     [Bypass] bit NULL DEFAULT 0,
     [Capten_No] int NULL DEFAULT 0,
@@ -1020,7 +1020,7 @@ CREATE TABLE [dbo].[MasterWS_Type] (
 );
 GO
 CREATE TABLE [dbo].[MixPayment] (
-    [Branch_No] int NULL DEFAULT 0,
+    [Branch_No] int NULL DEFAULT 1,
     [BranchID] int NULL DEFAULT 0,
     [CompID] int NULL DEFAULT 0,
     [Inv_No] int NULL DEFAULT 0,
@@ -1203,11 +1203,11 @@ GO
 CREATE TABLE [dbo].[Points_Informations] (
     [AnyDesk_Address] nvarchar(255) NULL,
     [branch_id] nvarchar(255) NULL,
-    [BranchID] int NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 1,
     [BranchNo] int NULL DEFAULT 0,
     [CallCenter] nvarchar(255) NULL,
     [ClientId] nvarchar(255) NULL,
-    [Company_ID] int NULL DEFAULT 0,
+    [Company_ID] int NULL DEFAULT 1,
     [CompID] int NULL DEFAULT 0,
     [ComputerName] nvarchar(255) NULL,
     [DataBaseName] nvarchar(255) NULL,
@@ -1227,12 +1227,12 @@ CREATE TABLE [dbo].[Points_Informations] (
 GO
 CREATE TABLE [dbo].[PreMasterInvoice] (
     [Branch_No] int NULL DEFAULT 0,
-    [BranchID] int NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 1,
     [Capten_No] int NULL DEFAULT 0,
     [Cashier_No] int NULL DEFAULT 0,
     [Cheque_No] nvarchar(255) NULL,
     [Company_No] int NULL DEFAULT 0,
-    [CompID] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 1,
     [Customer_No] int NULL DEFAULT 0,
     [Delivery_Man_No] int NULL DEFAULT 0,
     [Delivery_Status_No] int NULL DEFAULT 0,
@@ -1363,8 +1363,8 @@ CREATE TABLE [dbo].[ReceiptsCash] (
 );
 GO
 CREATE TABLE [dbo].[RentalCustomer] (
-    [BranchID] int NULL DEFAULT 0,
-    [CompID] int NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 1,
+    [CompID] int NULL DEFAULT 1,
     [ID] int NULL DEFAULT 0,
     [No] int NULL DEFAULT 0,
     [P_Date] datetime NULL,
@@ -1440,7 +1440,7 @@ CREATE TABLE [dbo].[SecMasterPurchase] (
     [Change_Value] float NULL DEFAULT 0,
     [Cheque_No] nvarchar(255) NULL,
     [Company_No] int NULL DEFAULT 0,
-    [CompID] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 1,
     [Gift_Card_No] nvarchar(255) NULL,
     [InvoiceWithTax] bit NULL DEFAULT 0,
     [Note] nvarchar(255) NULL,
@@ -1529,8 +1529,8 @@ CREATE TABLE [dbo].[SettingsProgram] (
     [Description] nvarchar(255) NULL,
     [Status] nvarchar(255) NULL,
     [Password] nvarchar(255) NULL,
-    [CompID] int NULL DEFAULT 0,
-    [BranchID] int NULL DEFAULT 0
+    [CompID] int NULL DEFAULT 1,
+    [BranchID] int NULL DEFAULT 1
 );
 GO
 CREATE TABLE [dbo].[SetUpScreenDetails] (
@@ -1750,8 +1750,8 @@ CREATE TABLE [dbo].[SlaveTable] (
 );
 GO
 CREATE TABLE [dbo].[SlaveWastedAndSample] (
-    [BranchID] int NULL DEFAULT 0,
-    [CompID] int NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 1,
+    [CompID] int NULL DEFAULT 1,
     [Discount_Per] float NULL DEFAULT 0,
     [IndexRow] int NULL DEFAULT 0,
     [Item_Barcode] nvarchar(50) NULL,
@@ -2246,8 +2246,8 @@ CREATE TABLE [dbo].[Users] (
 GO
 CREATE TABLE [dbo].[VisitDay] (
     [AllDays] nvarchar(255) NULL,
-    [BranchID] int NULL DEFAULT 0,
-    [CompID] int NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 1,
+    [CompID] int NULL DEFAULT 1,
     [Friday] nvarchar(255) NULL,
     [Monday] nvarchar(255) NULL,
     [Saturday] nvarchar(255) NULL,
@@ -2662,8 +2662,9 @@ GO
 
 -- Rows a new database needs. Company 1, branch 1, point 1 are what the login screen falls back
 -- to (frm_Login: CompID 1 when Company_Informations is empty); the Branchs row itself is written
--- by SP_InsertData from the wizard's values. AuthorityToUseTheProgram stays empty, as in a
--- fresh install.
+-- by SP_InsertData from the wizard's values. The first user's password is 1, the one password
+-- frm_Login compares without encrypting it. AuthorityToUseTheProgram stays empty, as in a fresh
+-- install.
 DECLARE @i int;
 SET @i = 1;
 WHILE @i <= 264
@@ -2682,7 +2683,7 @@ INSERT INTO PaymentsTypes (Pymnt_Type_ID, ADesc, EDesc) VALUES
 INSERT INTO OrderType (No, ADesc, EDesc) VALUES (1, N'سفري', N'Takeaway'), (2, N'طلب من السيارة', N'Drive Thru'), (3, N'توصيل', N'Delivery'), (4, N'طلب إلكتروني', N'API');
 INSERT INTO UserGroups (UserGroup_ID, UserGroup_ADesc, UserGroup_EDesc, CompID, BranchID) VALUES (1, N'مدير', N'Admin', 1, 1), (2, N'كاشير', N'Cashier', 1, 1);
 INSERT INTO Users (Users_ID, User_Login_Name, User_Full_Name, User_Pw, User_Group_No, User_Status, Language_ID, CompID, BranchID)
-VALUES (1, N'admin', N'Admin', N'123', 1, 1, 1, 1, 1);
+VALUES (1, N'admin', N'Admin', N'1', 1, 1, 1, 1, 1);
 INSERT INTO UserPremissions (User_ID, CompID, BranchID, AllowOpenCash, AllowStaffOperation, AllowSampleOperation, AllowReturnProductOperation,
     AllowWastedOperation, AllowDiscounOperation, AllowPrintInvoice, AllowPremissionsEdit, AllowPremissionDelete, AllowPremissionAdd,
     AllowReceiptVouchaers, AllowAddNewItem, AllowPrintProforma, AllowChangePrice, AllowEDitPriceCustomer, AllowChangeSalePrice, ChangeTotal,
