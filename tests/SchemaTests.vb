@@ -133,6 +133,37 @@ Public Class SchemaTests
     End Sub
 
     <Fact>
+    Public Sub InvoiceIsSavedAndTakesItsItemsOutOfStock()
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_SubCat_No, P_Cat_No, P_Unit_No, P_Tax, P_Price1, P_Cost, P_Current_Qnty, CompID, BranchID) VALUES (N'80', N'80', N'Tea', N'Tea', 1, 1, 1, 1, 5, 2, 10, 1, 1)")
+        Dim lines As New DataTable
+        For Each c In {"IndexRow", "IsReplP1P2", "SalePrice", "P2", "Tax", "Barcode", "ItemName", "G_ID", "Unit_No", "Quantity", "Services", "P_Cost", "Discount", "OfferQty", "OfferPrice", "P_ID"}
+            lines.Columns.Add(c)
+        Next
+        lines.Rows.Add(1, False, 5, 5, 0, "80", "Tea", 1, 1, 2, 0, 2, 0, 0, 0, "80")
+        Dim saved = New InvoiceDataAcces().AddNew_MasterInvoice(81, Date.Today, Date.Now, 1, 1, 1, 1, 1, 1, 1, Date.Today.Year, 10, 1, 1, 1, -1, "-1", "-1", "-1", -1, -1, 10, "-1",
+                                                              lines, "", "", "", "", "", "", "0", 1, 0, "", 0, 1, 1, -1, False, "0", False)
+        Assert.Equal(1, saved)
+        ' Store 1 is the sales store, whose stock is the product's own quantity.
+        Assert.Equal(8, CInt(db.Scalar("SELECT P_Current_Qnty FROM Products WHERE P_ID = N'80'")))
+        Dim items As DataTable = SalesReportMakerDataAcces.SP_Select_InvoicesItems(1, -1, -1, Date.Today, Date.Today, ":", ":", 1, 1)
+        Assert.Equal(2, CInt(items.Select("Item_Barcode = '80'")(0)("Qty")))
+        Assert.Equal("Tea", ProductData.SearchProductByName("Te", 1, 1).Tables(0).Rows(0)("P_EDesc"))
+    End Sub
+
+    <Fact>
+    Public Sub PurchaseLinesArePrintedWithTheirSupplier()
+        db.Scalar("INSERT INTO Suppliers (Sup_ID, Sup_Name, CompID, BranchID) VALUES (90, N'Supplier 90', 1, 1)")
+        db.Scalar("INSERT INTO MasterPurchase (Purchase_No, Supplier_No, Company_No, Branch_No, Sell_Date, Paid_Value) VALUES (91, 90, 1, 1, GETDATE(), 46)")
+        Using cn As New SqlConnection(SharedModule.ConStr(False))
+            cn.Open()
+            Assert.True(PurchaseDataAccess.AddNew_SalvePurchase(91, "80", "Tea", 1, 2, 20, 0, 2, 0, 0.15, False, 5, 1, cn, "", 0, 1, 1))
+        End Using
+        Dim printed As DataTable = PurchaseDataAccess.PrintPurchases(91, 1, 1)
+        Assert.Equal("Supplier 90", printed.Rows(0)("Sup_Name"))
+        Assert.Equal(46.0, Math.Round(CDbl(printed.Rows(0)("TotalValue")), 2))
+    End Sub
+
+    <Fact>
     Public Sub SplitAndOrderScreenFunctionsReturnTheirRows()
         Assert.Equal(3, CInt(db.Scalar("SELECT COUNT(*) FROM dbo.Split(N'4,5,6', N',')")))
         db.Scalar("INSERT INTO TempSlaveTable (Order_No, Table_No, IndexRow, Sell_Time, StatusType, ReturnToOrderScreen1) VALUES (70, 7, 1, GETDATE(), 2, 1)")
