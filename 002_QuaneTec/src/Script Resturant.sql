@@ -639,10 +639,12 @@ CREATE TABLE [dbo].[CustTree_Settinge] (
 );
 GO
 CREATE TABLE [dbo].[D_Table] (
-    [Hold_Number] int NULL DEFAULT 0,
     [Hold_Status] int NULL DEFAULT 0,
+    [Hold_Number] int NULL DEFAULT 0,
+    [SortedNo] int NULL DEFAULT 0,
     [IsOrder] int NULL DEFAULT 0,
-    [SortedNo] int NULL DEFAULT 0
+    [BranchID] int NULL DEFAULT 1,
+    [CompID] int NULL DEFAULT 1
 );
 GO
 CREATE TABLE [dbo].[DailyWork] (
