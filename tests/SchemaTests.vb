@@ -164,6 +164,18 @@ Public Class SchemaTests
     End Sub
 
     <Fact>
+    Public Sub IntegrationSettingsAreKeptInTheirOwnDatabase()
+        ' frm_ProgramSettings keeps the server and login of CS.txt and names MassIntegrationDb.
+        Dim cs = "Data Source=" & db.Server & ";User Id=sa;Password=pos;Initial Catalog=MassIntegrationDb;"
+        Dim terminal As New QuariLia.DALDTO With {.Title = "Terminal " & db.Name, .BaseURL = "http://127.0.0.1/", .Settings = "{}", .Links = "[]",
+                                                  .Type = QuariLia.IntegrationEnum.Dejavoo, .RequestType = QuariLia.RequestType.HttpPost, .IsActive = True}
+        Assert.Equal(1, QuariLia.IntegrationDAL.CreateNew(cs, terminal, db.Name))
+        Dim row = QuariLia.IntegrationDAL.GetActiveIntegration(cs, db.Name, Nothing, Nothing, Nothing).Rows(0)
+        Assert.Equal("Terminal " & db.Name, row("Title"))
+        Assert.Equal(CInt(QuariLia.IntegrationEnum.Dejavoo), CInt(row("Type")))
+    End Sub
+
+    <Fact>
     Public Sub SplitAndOrderScreenFunctionsReturnTheirRows()
         Assert.Equal(3, CInt(db.Scalar("SELECT COUNT(*) FROM dbo.Split(N'4,5,6', N',')")))
         db.Scalar("INSERT INTO TempSlaveTable (Order_No, Table_No, IndexRow, Sell_Time, StatusType, ReturnToOrderScreen1) VALUES (70, 7, 1, GETDATE(), 2, 1)")
