@@ -1,14 +1,14 @@
 Imports System.Data.SqlClient
 Imports POSBuissnes
 
-' 004 through its own classes, on a database of its own made by SqlServerFixture (the SQL Server
+' 004 through its own classes, on a database of its own made by WizardDatabase (the SQL Server
 ' stand-in). The program holds company 1, branch 1 in PrintCrystalReport.r_CompID/r_BranchID.
 <Collection("WorkingFolder")>
 Public Class POSBuissnesTests
-    Implements IClassFixture(Of SqlServerFixture)
-    Private ReadOnly fx As SqlServerFixture
+    Implements IClassFixture(Of WizardDatabase)
+    Private ReadOnly fx As WizardDatabase
 
-    Public Sub New(fixture As SqlServerFixture)
+    Public Sub New(fixture As WizardDatabase)
         fx = fixture
         PrintCrystalReport.r_CompID = 1
         PrintCrystalReport.r_BranchID = 1

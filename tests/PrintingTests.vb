@@ -4,7 +4,7 @@ Imports POSBuissnes
 
 ' What 004 prints reaches the spool folder (POS_SPOOL): the Crystal stand-in writes each printed report
 ' there, and the spooler stand-in (stubs/Win32Native) logs each cash-drawer kick there. Both classes are
-' in the WorkingFolder collection, so that no two tests change the working folder or POS_SPOOL at once.
+' in collections that run apart, so that no two tests change the working folder or POS_SPOOL at once.
 Friend Module Spool
     Public Function NewSpool() As String
         Dim folder = Path.Combine(Path.GetTempPath(), "pos-spool-" & Guid.NewGuid().ToString("N"))
@@ -13,12 +13,11 @@ Friend Module Spool
     End Function
 End Module
 
-<Collection("WorkingFolder")>
+<Collection("WizardDatabase")>
 Public Class ReportPrintingTests
-    Implements IClassFixture(Of SqlServerFixture)
-    Private ReadOnly fx As SqlServerFixture
+    Private ReadOnly fx As WizardDatabase
 
-    Public Sub New(fixture As SqlServerFixture)
+    Public Sub New(fixture As WizardDatabase)
         fx = fixture
         PrintCrystalReport.r_CompID = 1
         PrintCrystalReport.r_BranchID = 1

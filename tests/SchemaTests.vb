@@ -36,6 +36,12 @@ Public Class WizardDatabase
         End Using
     End Function
 
+    ' 006 reads CS.txt from the working folder on every call.
+    Public Sub InFolder(action As Action)
+        Directory.SetCurrentDirectory(Folder)
+        action()
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         Directory.SetCurrentDirectory(before)
     End Sub

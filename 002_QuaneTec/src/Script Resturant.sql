@@ -1027,7 +1027,10 @@ CREATE TABLE [dbo].[MixPayment] (
     [PayID] int NULL DEFAULT 0,
     [Payment_Type] int NULL DEFAULT 0,
     [Payment_Value] float NULL DEFAULT 0,
-    [Point_No] int NULL DEFAULT 0
+    [Point_No] int NULL DEFAULT 0,
+    [AmericanExpress_value] float NULL DEFAULT 0,
+    [DiscoverdCard] float NULL DEFAULT 0,
+    [FoodStamp] float NULL DEFAULT 0
 );
 GO
 CREATE TABLE [dbo].[MixPayments] (
