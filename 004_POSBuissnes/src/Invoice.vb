@@ -47,9 +47,9 @@ Public Class Invoice
     Private _iQtyInHold As Double
     Private _IndexRowHold As Integer
 
-    Private stCompInfo As A_SharedClass.stCompanyInfo 'define a structure object
-    Private stPoint As A_SharedClass.stPointInfo 'define a structure object
-    Private oShared As New A_SharedClass
+    Private stCompInfo As clsShared.stCompanyInfo 'define a structure object
+    Private stPoint As clsShared.stPointInfo 'define a structure object
+    Private oShared As New clsShared
     '//////'itemName
     Private _iInv_No As Integer
     Private _iItem_Barcode As String
@@ -487,11 +487,11 @@ Public Class Invoice
     Public Shared Function GetInformationInvoiceForLScreenFromSlaveInvoice(Inv_Id As Integer) As DataTable
         Return InvoiceDataAcces.GetInformationInvoiceForLScreenFromSlaveInvoice(Inv_Id)
     End Function
-    Public Shared Function GetInvoiceMasterInformationByInvNO(ByVal InvNo As Integer) As System.Data.DataTable
-        Return InvoiceDataAcces.GetInvoiceMasterInformationByInvNO(InvNo)
+    Public Shared Function GetInvoiceMasterInformationByInvNO(ByVal InvNo As Integer, Optional ByVal CompID As Integer = -1, Optional ByVal BranchID As Integer = -1) As System.Data.DataTable
+        Return InvoiceDataAcces.GetInvoiceMasterInformationByInvNO(InvNo, If(CompID = -1, PrintCrystalReport.r_CompID, CompID), If(BranchID = -1, PrintCrystalReport.r_BranchID, BranchID))
     End Function
-    Public Shared Function GetInvoiceSlaveInformationByInvNO(ByVal InvNo As Integer) As DataTable
-        Return InvoiceDataAcces.GetInvoiceSlaveInformationByInvNO(InvNo)
+    Public Shared Function GetInvoiceSlaveInformationByInvNO(ByVal InvNo As Integer, Optional ByVal CompID As Integer = -1, Optional ByVal BranchID As Integer = -1) As DataTable
+        Return InvoiceDataAcces.GetInvoiceSlaveInformationByInvNO(InvNo, If(CompID = -1, PrintCrystalReport.r_CompID, CompID), If(BranchID = -1, PrintCrystalReport.r_BranchID, BranchID))
     End Function
     Public Shared Function Update_QRAfterTransferInvoiceNewToTax(qrBytes, InvoiceNo) As Boolean
         Return InvoiceDataAcces.Update_QRAfterTransferInvoiceNewToTax(qrBytes, InvoiceNo)
@@ -639,7 +639,7 @@ Public Class Invoice
         Try
             ' If the point info cannot be read, the error is ignored and ipoint_No keeps its
             ' earlier value, which is 0 after ResetValues.
-            stPoint = oShared.Get_PointInfo()
+            stPoint = clsShared.Get_PointInfo(PrintCrystalReport.r_BranchID)
             ipoint_No = stPoint.pointNo
         Catch ex As Exception
         End Try
@@ -1127,7 +1127,7 @@ Public Class Invoice
     '===================Get All data by PK================================================================
     Public Function Get_SlaveTable(bSysIsAutoRepair) As DataTable
         Dim oInvoice As New InvoiceDataAcces
-        Return oInvoice.Get_SlaveTable(iTable_No, bSysIsAutoRepair)
+        Return oInvoice.Get_SlaveTable(iTable_No, bSysIsAutoRepair, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     Public Function Get_DispatchDriversByStatus(ByVal Status) As DataTable
@@ -1162,7 +1162,7 @@ Public Class Invoice
                             ByVal Sub_Cat_ID As Integer, ByVal CompId As Integer, ByVal BranchID As Integer)
         ' These outputs describe the newest invoice for CompId and BranchID, not a chosen number.
         ' This must run after the save and before another invoice is saved on that branch.
-        OrderNumber = oInvoiceDataAcces.Get_OrderNumber()
+        OrderNumber = oInvoiceDataAcces.Get_OrderNumber(CompId, BranchID)
         InvoiceNumber = InvoiceDataAcces.GetMaxInvoice(CompId, BranchID)
         dtAllAnformationAboutTheInvoice = SalesReportMakerDataAcces.dtGetSlaveInvInformation(InvoiceNumber, "Select All", " ",
                                                                                                       False, PosNo, "", "", Sub_Cat_ID, 0)
@@ -1194,7 +1194,7 @@ Public Class Invoice
     End Function
 
     Public Shared Function Get_SlaveInvoice(InvoiceNo As Integer, point_No As Integer) As DataTable
-        Return InvoiceDataAcces.Get_SlaveInvoice(InvoiceNo, point_No)
+        Return InvoiceDataAcces.Get_SlaveInvoice(InvoiceNo, point_No, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function UserOfInvoice(InvoiceNo As Integer) As DataTable
         Return InvoiceDataAcces.UserOfInvoice(InvoiceNo)
@@ -1215,7 +1215,7 @@ Public Class Invoice
         Return InvoiceDataAcces.InsertPointCounter(CountPoint, PointCardNo)
     End Function
     Public Shared Function GetInvoiceInformation(ByVal InvoiceNo As Integer, SalePriceType As Integer, ByVal WithTax As Boolean) As DataTable
-        Return InvoiceDataAcces.GetInvoiceInformation(InvoiceNo, SalePriceType, WithTax)
+        Return InvoiceDataAcces.GetInvoiceInformation(InvoiceNo, SalePriceType, WithTax, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function GetMaxOrderNo(ByVal TableNo As Integer) As Integer
         Return InvoiceDataAcces.GetMaxOrderNo(TableNo)
@@ -1337,9 +1337,9 @@ Public Class Invoice
     Public Shared Function GetIpPing(ByVal IpAddress As String) As Boolean
 
     End Function
-    Public Function AddNew_SlaveWTableMasterBlack(ByRef dtInformation As DataTable, ByVal CustomerName As String, ByVal WithService As Boolean, ByVal WaterID As Integer, ByVal TabelSetNo As Integer, ByVal Mt As Integer, ByVal Cust_CarNumber As String, ByVal OldCarOdometer As Double, ByVal CurrentCarOdometer As Double, ByVal CustomerID As Integer, ByVal WaiterIdBeforeSpliit As Integer, ByVal CashierNo As Integer, ByVal PointNo As Integer, ByVal CompID As Integer, ByVal BranchID As Integer, ByVal BlackStart As Integer, ByVal Store_No As Integer, ByVal GiftValue As String, ByVal CardType As String, ByVal CustomerCardNo As String, ByVal CustomerPointCount As String, ByVal CustomerPointPayed As String, ByVal PointValue As String, ByVal CarOdometer As Double, ByVal GiftId As String, ByVal TotalOfPointWithoutTax As String, ByVal ActiveCustPoint As Boolean)
+    Public Function AddNew_SlaveWTableMasterBlack(ByRef dtInformation As DataTable, ByVal CustomerName As String, ByVal WithService As Boolean, ByVal WaterID As Integer, ByVal TabelSetNo As Integer, ByVal Mt As Integer, ByVal Cust_CarNumber As String, ByVal OldCarOdometer As Double, ByVal CurrentCarOdometer As Double, ByVal CustomerID As Integer, ByVal WaiterIdBeforeSpliit As Integer, ByVal CashierNo As Integer, ByVal PointNo As Integer, ByVal CompID As Integer, ByVal BranchID As Integer, ByVal BlackStart As Integer, ByVal Store_No As Integer, ByVal GiftValue As String, ByVal CardType As String, ByVal CustomerCardNo As String, ByVal CustomerPointCount As String, ByVal CustomerPointPayed As String, ByVal PointValue As String, ByVal CarOdometer As Double, ByVal GiftId As String, ByVal TotalOfPointWithoutTax As String, ByVal ActiveCustPoint As Boolean, Optional ByRef TableSavedNo As Integer = 0)
         Dim oInvoice As New InvoiceDataAcces
-        Return oInvoice.AddNew_SlaveWTableMasterBlack(dtInformation, CustomerName, WithService, WaterID, TabelSetNo, Mt, Cust_CarNumber, OldCarOdometer, CurrentCarOdometer, CustomerID, WaiterIdBeforeSpliit, CashierNo, PointNo, CompID, BranchID, BlackStart, Store_No, GiftValue, CardType, CustomerCardNo, CustomerPointCount, CustomerPointPayed, PointValue, CarOdometer, GiftId, TotalOfPointWithoutTax, ActiveCustPoint)
+        Return oInvoice.AddNew_SlaveWTableMasterBlack(dtInformation, CustomerName, WithService, WaterID, TabelSetNo, Mt, Cust_CarNumber, OldCarOdometer, CurrentCarOdometer, CustomerID, WaiterIdBeforeSpliit, CashierNo, PointNo, CompID, BranchID, BlackStart, Store_No, GiftValue, CardType, CustomerCardNo, CustomerPointCount, CustomerPointPayed, PointValue, CarOdometer, GiftId, TotalOfPointWithoutTax, ActiveCustPoint, TableSavedNo)
     End Function
 
     ''' <summary>
@@ -1348,15 +1348,18 @@ Public Class Invoice
     ''' <param name="invoiceNo">invoice no</param>
     ''' <returns>Max number for Invoice Return</returns>
     Public Shared Function Get_ReturnIncoiceNo(invoiceNo As Integer) As Integer
-        Return InvoiceDataAcces.Get_ReturnIncoiceNo(invoiceNo)
+        Return InvoiceDataAcces.Get_ReturnInvcoiceNo(invoiceNo, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
+    End Function
+    Public Shared Function Get_ReturnInvcoiceNo(invoiceNo As Integer, CompID As Integer, BranchID As Integer) As Integer
+        Return InvoiceDataAcces.Get_ReturnInvcoiceNo(invoiceNo, CompID, BranchID)
     End Function
 
-    Friend Shared Function GetInvoiceMasterReturnInformationByInvNO(invoiceNo As Integer) As DataTable
-        Return InvoiceDataAcces.GetInvoiceMasterReturnInformationByInvNO(invoiceNo)
+    Friend Shared Function GetInvoiceMasterReturnInformationByInvNO(invoiceNo As Integer, CompID As Integer, BranchID As Integer) As DataTable
+        Return InvoiceDataAcces.GetInvoiceMasterReturnInformationByInvNO(invoiceNo, CompID, BranchID)
     End Function
 
-    Friend Shared Function GetInvoiceSlaveReturnInformationByInvNO(invoiceNo As Integer) As DataTable
-        Return InvoiceDataAcces.GetInvoiceSlaveReturnInformationByInvNO(invoiceNo)
+    Friend Shared Function GetInvoiceSlaveReturnInformationByInvNO(invoiceNo As Integer, CompID As Integer, BranchID As Integer) As DataTable
+        Return InvoiceDataAcces.GetInvoiceSlaveReturnInformationByInvNO(invoiceNo, CompID, BranchID)
     End Function
 
 End Class

@@ -217,6 +217,9 @@ Public Class TransferInvoiceToTax
         End Set
     End Property
 
+    ''' <summary>Set when the seller is not under tax, so the invoice is sent as an income invoice.</summary>
+    Public Property IncomeInvoice As Boolean
+
     Private Shared _ReturnInvoiceWithoutReferenceInvoice As Boolean = False
     Public Property ReturnInvoiceWithoutReferenceInvoice() As Boolean
         Get
@@ -343,11 +346,11 @@ Public Class TransferInvoiceToTax
         ' these steps must run with the same current directory.
         Dim LocalTaxFilesFolderPath As String = Directory.GetCurrentDirectory() & "\TaxFilesFolder"
 
-        If A_SharedClass.IsExistingFolder(LocalTaxFilesFolderPath) Then
+        If clsShared.IsExistingFolder(LocalTaxFilesFolderPath) Then
             ' Save overwrites an existing file of the same name.
             xmlDoc.Save(LocalTaxFilesFolderPath & "\Invoice" & InvoiceNo & ".xml")
         Else
-            A_SharedClass.CreateFolder(LocalTaxFilesFolderPath)
+            clsShared.CreateFolder(LocalTaxFilesFolderPath)
             xmlDoc.Save(LocalTaxFilesFolderPath & "\Invoice" & InvoiceNo & ".xml")
         End If
 
@@ -960,12 +963,12 @@ Public Class TransferInvoiceToTax
     Private Shared Sub CreateInvoiceReturnFileXml(ByRef xmlDoc As XmlDocument, InvoiceNo As String)
         Dim LocalTaxFilesFolderPath As String = Directory.GetCurrentDirectory() & "\TaxFilesFolder"
 
-        If A_SharedClass.IsExistingFolder(LocalTaxFilesFolderPath) Then
+        If clsShared.IsExistingFolder(LocalTaxFilesFolderPath) Then
             ' Returns are saved as ReturnInvoice<n>.xml, so they never overwrite Invoice<n>.xml,
             ' which a later return may still need to read.
             xmlDoc.Save(LocalTaxFilesFolderPath & "\ReturnInvoice" & InvoiceNo & ".xml")
         Else
-            A_SharedClass.CreateFolder(LocalTaxFilesFolderPath)
+            clsShared.CreateFolder(LocalTaxFilesFolderPath)
             xmlDoc.Save(LocalTaxFilesFolderPath & "\ReturnInvoice" & InvoiceNo & ".xml")
         End If
 
@@ -1616,7 +1619,7 @@ Public Class TransferInvoiceToTax
         }
 
             ' Serialize the dictionary to a JSON string
-            Dim jsonString As String = JsonConvert.SerializeObject(data, Formatting.Indented)
+            Dim jsonString As String = JsonConvert.SerializeObject(data, Newtonsoft.Json.Formatting.Indented)
 
             ' Save the JSON string to a file
             Dim strFilePath As String = Directory.GetCurrentDirectory() & "\TaxFilesFolder\output.json"
