@@ -5386,6 +5386,7 @@ BEGIN
     EXEC (@Sql);
 END
 GO
+
 -- Tables and columns that 006's Hold_Table_DataAcces, SecurityData, CustomerData.2 and
 -- ProductData.11 read and write (held orders, purchase holds, table settings, licence history,
 -- customer tree, excluded items).
