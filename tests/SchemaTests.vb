@@ -184,8 +184,8 @@ Public Class SchemaTests
     <Fact>
     Public Sub SplitAndOrderScreenFunctionsReturnTheirRows()
         Assert.Equal(3, CInt(db.Scalar("SELECT COUNT(*) FROM dbo.Split(N'4,5,6', N',')")))
-        db.Scalar("INSERT INTO TempSlaveTable (Order_No, Table_No, IndexRow, Sell_Time, StatusType, ReturnToOrderScreen1) VALUES (70, 7, 1, GETDATE(), 2, 1)")
-        Dim count = db.Scalar("SELECT COUNT(*) FROM GetScreenOrder1WithTables(0, DATEADD(day, -1, GETDATE()), DATEADD(day, 1, GETDATE())) WHERE IsTable = 1 AND TableNo = 7")
+        db.Scalar("INSERT INTO TempSlaveTable (Order_No, Table_No, IndexRow, Sell_Time, StatusType) VALUES (70, 7, 1, GETDATE(), 2)")
+        Dim count = db.Scalar("SELECT COUNT(*) FROM GetScreenOrder1WithTables(0, DATEADD(day, -1, GETDATE()), DATEADD(day, 1, GETDATE())) WHERE ReturnToOrderScreen1 = 1 AND IsTable = 1 AND TableNo = 7")
         Assert.Equal(1, CInt(count))
     End Sub
 End Class
