@@ -1412,7 +1412,7 @@ CREATE TABLE [dbo].[Screens] (
     [MovePrev] nvarchar(255) NULL,
     [Point] int NULL DEFAULT 0,
     [Position5] nvarchar(255) NULL,
-    [ScreenActive] nvarchar(255) NULL,
+    [ScreenActive] bit NULL DEFAULT 0,
     [ScreenDesc] nvarchar(255) NULL,
     [ScreenForm] nvarchar(255) NULL,
     [ScreenNo] int NULL DEFAULT 0,
@@ -2706,6 +2706,12 @@ INSERT INTO Language (ID, InterfaceLanguage, CompID, BranchID) VALUES (1, 1, 1, 
 INSERT INTO PriceType (Price_ID, PriceDecAr, PriceDecEn) VALUES (1, N'سعر 1', N'Price 1'), (2, N'سعر 2', N'Price 2'), (3, N'سعر 3', N'Price 3');
 INSERT INTO PurchaseType (TypeID, PurchaseDescAr, PurchaseDescEn) VALUES (1, N'نقدي', N'Cash'), (2, N'آجل', N'Credit');
 INSERT INTO TransType (Trans_ID, Trans_ADesc, Trans_EDesc) VALUES (1, N'شراء', N'Purchase'), (2, N'مرتجع شراء', N'Purchase return');
+-- The order screens are only read and updated (ScreensSettingsDA, frm_OrderSecreen*): one row per
+-- screen form, switched off until frm_ScreensSettings turns it on for a point.
+INSERT INTO Screens (ScreenNo, ScreenDesc, ScreenForm, ScreenActive, ScreenX, ScreenY, DisplayOrderNo) VALUES
+ (1, N'Screen 1', N'frm_OrderSecreen1X', 0, N'0', N'0', 0), (2, N'Screen 2', N'frm_OrderSecreen2', 0, N'0', N'0', 0),
+ (3, N'Screen 3', N'frm_OrderSecreen3', 0, N'0', N'0', 0), (4, N'Screen 4', N'frm_OrderSecreen4X', 0, N'0', N'0', 0),
+ (5, N'Screen 5', N'frm_OrderSecreen5X', 0, N'0', N'0', 0), (6, N'Screen 6', N'frm_OrderSecreen6X', 0, N'0', N'0', 0);
 INSERT INTO MasterWS_Type (MasterWS_ID, Desc_Arabic, Desc_English) VALUES (1, N'تالف', N'Wasted'), (2, N'عينة', N'Sample');
 GO
 
