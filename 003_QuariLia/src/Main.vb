@@ -17,7 +17,8 @@ Public Class Main
         Dim reqText = New JObject()
         Dim strRes = ""
         Dim logObj As New LogDTO
-        Dim postBackup As DateTime
+        ' Set again just before the post; a failure before that is timed from the start of the call.
+        Dim postBackup As DateTime = DateTime.Now
 
         ' The till id is the first line of pos.txt in the working directory. A missing file, or a
         ' failed settings load, throws before the Try, so nothing is logged.
@@ -57,9 +58,7 @@ Public Class Main
             request.ContentType = "application/json"
             request.Method = "POST"
 
-            ' The timer covers writing the body and waiting for the response. If the Catch runs
-            ' before this line, ExecutionTime is DateTime's default, so the duration is measured
-            ' from year 1.
+            ' The timer covers writing the body and waiting for the response.
             postBackup = DateTime.Now
             Using writer = New StreamWriter(request.GetRequestStream())
                 writer.Write(requestData)

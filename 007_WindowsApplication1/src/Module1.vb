@@ -3,7 +3,7 @@ Imports System.IO
 
 Module Module1
     Private cryptKey As String = "CRYPT_KEY_PLACEHOLDER"
-    Private cryptIV() As Byte = {&HF0, &H3, &H2D, &H1D, &H0, &H4C, &HAD, &H3B}
+    Private cryptIV() As Byte = {&H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0}
     'CONNECTION STRING DECRYPT
     Public Function Decrypt(ByVal myText As String) As String
         Dim iv() As Byte = cryptIV
