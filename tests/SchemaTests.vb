@@ -26,7 +26,9 @@ Public Class WizardDatabase
         ' The same connection string as the wizard's CreateCSFile.
         Dim cs = "Data Source=" & Server & ";User Id=sa;Password=pos;Connect Timeout=45;Initial Catalog=" & Name & ";"
         File.WriteAllText(Path.Combine(Folder, "CS.txt"), SharedModule.Encrypt(cs))
-        DataInserted = BranchsData.InsertData("superdemo", Name, "till1", "")
+        DataInserted = BranchsData.InsertData("superdemo", Name, Net.Dns.GetHostName(), "")
+        PointOfSalesData.DeletePoints_Informations(1, 1)
+        PointOfSalesData.AddPoints_Informations("1", "Pos1", "Pos1", 1, Net.Dns.GetHostName(), Net.Dns.GetHostName(), "", "", "", "", "", 1)
     End Sub
 
     Public Function Scalar(sql As String) As Object
@@ -35,6 +37,12 @@ Public Class WizardDatabase
             Return cmd.ExecuteScalar()
         End Using
     End Function
+
+    ' 006 reads CS.txt from the working folder on every call.
+    Public Sub InFolder(action As Action)
+        Directory.SetCurrentDirectory(Folder)
+        action()
+    End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Directory.SetCurrentDirectory(before)
@@ -65,6 +73,9 @@ Public Class SchemaTests
         Assert.Equal("0", settings(263))
         Assert.Equal(db.Name, db.Scalar("SELECT CompNote FROM Branchs WHERE LocalBranch = 1"))
         Assert.Equal(0, CInt(db.Scalar("SELECT COUNT(*) FROM AuthorityToUseTheProgram")))
+        ' The login screen lists the first user of this computer's point; its password is 1.
+        Assert.Equal("admin", UserData.SelectAll_UserInformations(1, 1).Tables(0).Rows(0)("User_Login_Name"))
+        Assert.Equal(1, UserData.SelectUserInformations_ByIDAndPassword(1, "1", 1, 1).Tables(0).Rows.Count)
     End Sub
 
     <Fact>
@@ -128,10 +139,53 @@ Public Class SchemaTests
     End Sub
 
     <Fact>
+    Public Sub InvoiceIsSavedAndTakesItsItemsOutOfStock()
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_SubCat_No, P_Cat_No, P_Unit_No, P_Tax, P_Price1, P_Cost, P_Current_Qnty, CompID, BranchID) VALUES (N'80', N'80', N'Tea', N'Tea', 1, 1, 1, 1, 5, 2, 10, 1, 1)")
+        Dim lines As New DataTable
+        For Each c In {"IndexRow", "IsReplP1P2", "SalePrice", "P2", "Tax", "Barcode", "ItemName", "G_ID", "Unit_No", "Quantity", "Services", "P_Cost", "Discount", "OfferQty", "OfferPrice", "P_ID"}
+            lines.Columns.Add(c)
+        Next
+        lines.Rows.Add(1, False, 5, 5, 0, "80", "Tea", 1, 1, 2, 0, 2, 0, 0, 0, "80")
+        Dim saved = New InvoiceDataAcces().AddNew_MasterInvoice(81, Date.Today, Date.Now, 1, 1, 1, 1, 1, 1, 1, Date.Today.Year, 10, 1, 1, 1, -1, "-1", "-1", "-1", -1, -1, 10, "-1",
+                                                              lines, "", "", "", "", "", "", "0", 1, 0, "", 0, 1, 1, -1, False, "0", False)
+        Assert.Equal(1, saved)
+        ' Store 1 is the sales store, whose stock is the product's own quantity.
+        Assert.Equal(8, CInt(db.Scalar("SELECT P_Current_Qnty FROM Products WHERE P_ID = N'80'")))
+        Dim items As DataTable = SalesReportMakerDataAcces.SP_Select_InvoicesItems(1, -1, -1, Date.Today, Date.Today, ":", ":", 1, 1)
+        Assert.Equal(2, CInt(items.Select("Item_Barcode = '80'")(0)("Qty")))
+        Assert.Equal("Tea", ProductData.SearchProductByName("Te", 1, 1).Tables(0).Rows(0)("P_EDesc"))
+    End Sub
+
+    <Fact>
+    Public Sub PurchaseLinesArePrintedWithTheirSupplier()
+        db.Scalar("INSERT INTO Suppliers (Sup_ID, Sup_Name, CompID, BranchID) VALUES (90, N'Supplier 90', 1, 1)")
+        db.Scalar("INSERT INTO MasterPurchase (Purchase_No, Supplier_No, Company_No, Branch_No, Sell_Date, Paid_Value) VALUES (91, 90, 1, 1, GETDATE(), 46)")
+        Using cn As New SqlConnection(SharedModule.ConStr(False))
+            cn.Open()
+            Assert.True(PurchaseDataAccess.AddNew_SalvePurchase(91, "80", "Tea", 1, 2, 20, 0, 2, 0, 0.15, False, 5, 1, cn, "", 0, 1, 1))
+        End Using
+        Dim printed As DataTable = PurchaseDataAccess.PrintPurchases(91, 1, 1)
+        Assert.Equal("Supplier 90", printed.Rows(0)("Sup_Name"))
+        Assert.Equal(46.0, Math.Round(CDbl(printed.Rows(0)("TotalValue")), 2))
+    End Sub
+
+    <Fact>
+    Public Sub IntegrationSettingsAreKeptInTheirOwnDatabase()
+        ' frm_ProgramSettings keeps the server and login of CS.txt and names MassIntegrationDb.
+        Dim cs = "Data Source=" & db.Server & ";User Id=sa;Password=pos;Initial Catalog=MassIntegrationDb;"
+        Dim terminal As New QuariLia.DALDTO With {.Title = "Terminal " & db.Name, .BaseURL = "http://127.0.0.1/", .Settings = "{}", .Links = "[]",
+                                                  .Type = QuariLia.IntegrationEnum.Dejavoo, .RequestType = QuariLia.RequestType.HttpPost, .IsActive = True}
+        Assert.Equal(1, QuariLia.IntegrationDAL.CreateNew(cs, terminal, db.Name))
+        Dim row = QuariLia.IntegrationDAL.GetActiveIntegration(cs, db.Name, Nothing, Nothing, Nothing).Rows(0)
+        Assert.Equal("Terminal " & db.Name, row("Title"))
+        Assert.Equal(CInt(QuariLia.IntegrationEnum.Dejavoo), CInt(row("Type")))
+    End Sub
+
+    <Fact>
     Public Sub SplitAndOrderScreenFunctionsReturnTheirRows()
         Assert.Equal(3, CInt(db.Scalar("SELECT COUNT(*) FROM dbo.Split(N'4,5,6', N',')")))
-        db.Scalar("INSERT INTO TempSlaveTable (Order_No, Table_No, IndexRow, Sell_Time, StatusType, ReturnToOrderScreen1) VALUES (70, 7, 1, GETDATE(), 2, 1)")
-        Dim count = db.Scalar("SELECT COUNT(*) FROM GetScreenOrder1WithTables(0, DATEADD(day, -1, GETDATE()), DATEADD(day, 1, GETDATE())) WHERE IsTable = 1 AND TableNo = 7")
+        db.Scalar("INSERT INTO TempSlaveTable (Order_No, Table_No, IndexRow, Sell_Time, StatusType) VALUES (70, 7, 1, GETDATE(), 2)")
+        Dim count = db.Scalar("SELECT COUNT(*) FROM GetScreenOrder1WithTables(0, DATEADD(day, -1, GETDATE()), DATEADD(day, 1, GETDATE())) WHERE ReturnToOrderScreen1 = 1 AND IsTable = 1 AND TableNo = 7")
         Assert.Equal(1, CInt(count))
     End Sub
 End Class
