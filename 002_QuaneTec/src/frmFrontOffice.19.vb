@@ -459,7 +459,7 @@ Partial Public Class frmFrontOffice
 
                                                 End If
                                                 Try
-                                                    Dim frmInv As New ReportViewForm
+                                                    Dim frmInv As New frmCrystal_ReportsViewer
                                                     If PrintShortFirstReportInCloseCash Then
                                                         ' The save above used GetMaxRecepitCash as the new
                                                         ' record number, and this reads GetMaxRecepitCash

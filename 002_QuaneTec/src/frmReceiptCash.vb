@@ -270,7 +270,7 @@ Public Class frmReceiptCash
 
 
         FilldataMasterReturnProducts(userFdate, userTdate, userFtime, userTtime, Capten_No, Pno)
-        Dim form As New QuaneTec.ReportViewForm
+        Dim form As New QuaneTec.frmCrystal_ReportsViewer
         Dim dt As New DataTable
         Dim dtZdiscount As New DataTable
         dt = POSBuissnes.SalesReportMaker.printZDiscountreport(variables.userFdate, variables.userTdate, Format(variables.userFtime, "hh:mm:ss tt"), Format(variables.userTtime, "hh:mm:ss tt"), Capten_No, Pno)
@@ -499,7 +499,7 @@ Public Class frmReceiptCash
                 r.Dispose()
             End If
             Try
-                Dim frm1 As New ReportViewForm
+                Dim frm1 As New frmCrystal_ReportsViewer
 
                 dt = POSBuissnes.SalesReportMaker.ZReading(POSBuissnes.RecepitCash.GetMaxRecepitCash - 1)
                 If modGame.InterfaceLanguage = modGame.InterfaceArabic Then

@@ -441,7 +441,7 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
                 Case DialogResult.Yes
                     If AllowToClick Then
                         AllowToClick = Not AllowToClick
-                        Dim frmReportViewForm As New ReportViewForm
+                        Dim frmReportViewForm As New frmCrystal_ReportsViewer
                         Dim dtTaxReportMaster As New DataTable()
                         ' ToShortDateString followed by CType back to Date drops the time of day.
                         ' Both steps use the current culture, so the round trip stays consistent.
@@ -459,7 +459,7 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
                 Case DialogResult.No
                     If AllowToClick Then
                         AllowToClick = Not AllowToClick
-                        Dim frmReportViewForm As New ReportViewForm
+                        Dim frmReportViewForm As New frmCrystal_ReportsViewer
                         Dim dtTaxReportMaster As New DataTable()
                         dtTaxReportMaster = SalesReport_CustomerCarsMaker.printtaxreport(CType(dtpStartDate.Value.ToShortDateString, Date), CType(dtpEndDate.Value.ToShortDateString, Date), "00:00", "23:59")
 

@@ -16,7 +16,7 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
 
             Select Case dlgRes
                 Case DialogResult.Yes
-                    Dim RVF As New ReportViewForm
+                    Dim RVF As New frmCrystal_ReportsViewer
                     Dim dt As New DataTable
                     dt = SalesReport_CustomerCarsMaker.SalesReport(dtpStartDate.Value.ToShortDateString, dtpEndDate.Value.ToShortDateString, mtbStartTime.Text.Trim, mtbEndTime.Text.Trim)
                     If InterfaceLanguage = InterfaceArabic Then
@@ -25,7 +25,7 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
                         RVF.DirectPrint("TotalSalesByDay", "Mass", , , , , dt)
                     End If
                 Case DialogResult.No
-                    Dim RVF As New ReportViewForm
+                    Dim RVF As New frmCrystal_ReportsViewer
                     Dim dt As New DataTable
                     dt = SalesReport_CustomerCarsMaker.SalesReport(dtpStartDate.Value.ToShortDateString, dtpEndDate.Value.ToShortDateString, mtbStartTime.Text.Trim, mtbEndTime.Text.Trim)
                     If InterfaceLanguage = InterfaceArabic Then

@@ -195,7 +195,7 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
         FillExpenses()
         FillGV_AllMasterInvoice()
 
-        Dim rptv As New ReportViewForm
+        Dim rptv As New frmCrystal_ReportsViewer
         Dim dtSearch As New DataTable
         Dim dtSearch1 As New DataTable
 

@@ -420,7 +420,7 @@ Partial Public Class frm_salesreportmaker
 
     Private Sub Button1_Click_3(sender As Object, e As EventArgs)
         AllowToClick = Not (AllowToClick)
-        Dim Rpoerfrm As New ReportViewForm
+        Dim Rpoerfrm As New frmCrystal_ReportsViewer
         Dim dt As New DataTable
         dt = POSBuissnes.SalesReportMaker.printtaxreport(dtpStartDate.Value.ToShortDateString, dtpEndDate.Value.ToShortDateString, "00:00", "23:59", -1)
         Dim c As New frmCrystal_ReportsViewer

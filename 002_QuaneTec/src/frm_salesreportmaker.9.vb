@@ -173,7 +173,7 @@ Partial Public Class frm_salesreportmaker
             ' Yes prints directly, No opens a preview, and any other result does nothing.
             Select Case _frm_Printer.ShowDialog
                 Case DialogResult.Yes
-                    Dim report As New ReportViewForm
+                    Dim report As New frmCrystal_ReportsViewer
                     Dim dt As New DataTable
                     dt = SalesReportMaker.SalesReport(dtpStartDate.Value.ToShortDateString, dtpEndDate.Value.ToShortDateString, mtbStartTime.Text.Trim, mtbEndTime.Text.Trim)
 
@@ -197,7 +197,7 @@ Partial Public Class frm_salesreportmaker
                     Rpt.Close()
                     Rpt.Dispose()
                 Case DialogResult.No
-                    Dim report As New ReportViewForm
+                    Dim report As New frmCrystal_ReportsViewer
                     Dim dt As New DataTable
                     dt = SalesReportMaker.SalesReport(dtpStartDate.Value.ToShortDateString, dtpEndDate.Value.ToShortDateString, mtbStartTime.Text.Trim, mtbEndTime.Text.Trim)
                     If InterfaceLanguage = InterfaceArabic Then

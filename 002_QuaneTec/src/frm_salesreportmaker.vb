@@ -276,7 +276,7 @@ Partial Public Class frm_salesreportmaker
                     If AllowToClick Then
                         AllowToClick = Not AllowToClick
 
-                        Dim frmrv As New ReportViewForm
+                        Dim frmrv As New frmCrystal_ReportsViewer
                         Dim dtr As New DataTable
                         dtr = SalesReportMaker.printtaxreportnew(dtpStartDate.Value, dtpEndDate.Value, cmd_Branch.SelectedValue)
 
@@ -298,7 +298,7 @@ Partial Public Class frm_salesreportmaker
                     If AllowToClick Then
                         AllowToClick = Not AllowToClick
 
-                        Dim frmrv As New ReportViewForm
+                        Dim frmrv As New frmCrystal_ReportsViewer
                         Dim dtr As New DataTable
                         ' -1 is the cmd_Branch value that cmdAll_SelectionChangeCommitted treats
                         ' as all branches.
@@ -319,7 +319,7 @@ Partial Public Class frm_salesreportmaker
                         AllowToClick = Not AllowToClick
 
                         Dim frmrv = New frmCrystal_ReportsViewer
-                        Dim frmm As New ReportViewForm
+                        Dim frmm As New frmCrystal_ReportsViewer
 
                         ' Date and time travel as one string: the short date in the current
                         ' culture, a space, then the trimmed mask text. An incomplete time mask
@@ -362,7 +362,7 @@ Partial Public Class frm_salesreportmaker
                     If AllowToClick Then
                         AllowToClick = Not AllowToClick
 
-                        Dim frmm As New ReportViewForm
+                        Dim frmm As New frmCrystal_ReportsViewer
                         Dim dtr As New DataTable
                         dtr = SalesReportMaker.printtaxReturn(dtpStartDate.Value.ToShortDateString, dtpEndDate.Value.ToShortDateString, mtbStartTime.Text.Trim, mtbEndTime.Text.Trim, -1)
 

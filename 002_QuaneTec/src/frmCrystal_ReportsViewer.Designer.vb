@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class ReportViewForm
+Partial Class frmCrystal_ReportsViewer
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -22,7 +22,7 @@ Partial Class ReportViewForm
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(ReportViewForm))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmCrystal_ReportsViewer))
         Me.CrystalReportViewer = New CrystalDecisions.Windows.Forms.CrystalReportViewer()
         Me.CrystalReportViewer1 = New CrystalDecisions.Windows.Forms.CrystalReportViewer()
         Me.SuspendLayout()
@@ -45,14 +45,14 @@ Partial Class ReportViewForm
         resources.ApplyResources(Me.CrystalReportViewer1, "CrystalReportViewer1")
         Me.CrystalReportViewer1.Name = "CrystalReportViewer1"
         '
-        'ReportViewForm
+        'frmCrystal_ReportsViewer
         '
         resources.ApplyResources(Me, "$this")
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.Controls.Add(Me.CrystalReportViewer1)
         Me.Controls.Add(Me.CrystalReportViewer)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
-        Me.Name = "ReportViewForm"
+        Me.Name = "frmCrystal_ReportsViewer"
         Me.TopMost = True
         Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
         Me.ResumeLayout(False)

@@ -1,11 +1,15 @@
-Public Class ReportViewForm
+Public Class frmCrystal_ReportsViewer
     Private _directPrintZreport As DataTable
+    ''' <summary>
+    ''' The report that the callers build with PrintCrystalReport; Load shows it in the viewer.
+    ''' </summary>
+    Public r As CrystalDecisions.CrystalReports.Engine.ReportDocument
 
     ''' <summary>
     ''' Assigning a DataTable binds the report to the viewer for on-screen preview; nothing is
     ''' printed.
     ''' </summary>
-    Public WriteOnly Property PrintPreview(ByVal ReportName As String, Optional ByVal StartDate As String = "", Optional ByVal EndDate As String = "", Optional ByVal StartTime As String = "", Optional ByVal EndTime As String = "") As DataTable
+    Default Public WriteOnly Property PrintPreview(ByVal ReportName As String, Optional ByVal StartDate As String = "", Optional ByVal EndDate As String = "", Optional ByVal StartTime As String = "", Optional ByVal EndTime As String = "") As DataTable
 
 
         Set(ByVal value As DataTable)
@@ -144,7 +148,7 @@ Public Class ReportViewForm
     End Property
 
     Private Sub ReportViewForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-
+        If r IsNot Nothing Then CrystalReportViewer.ReportSource = r
 
     End Sub
 
