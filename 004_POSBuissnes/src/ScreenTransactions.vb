@@ -1,0 +1,25 @@
+Imports POSDataAccess
+''' <summary>
+''' Business layer for the orders shown on the kitchen and order screens. Every member hands its
+''' arguments to ScreenTransactionsDataAccess.
+''' </summary>
+Public Class ScreenTransactions
+    Public Shared Function Get_AllScreenTransactions() As DataTable
+        Return ScreenTransactionsDataAccess.Get_AllScreenTransactions()
+    End Function
+    Public Shared Function Delete_OldScreenTransaction() As Boolean
+        Return ScreenTransactionsDataAccess.Delete_OldScreenTransaction()
+    End Function
+    Public Shared Function Get_OrderNoCompleted(ByVal destinations As String) As Integer
+        Return ScreenTransactionsDataAccess.Get_OrderNoCompleted(destinations)
+    End Function
+    Public Shared Function Get_InfoOrder(ByVal Id As String) As DataTable
+        Return ScreenTransactionsDataAccess.Get_InfoOrder(Id)
+    End Function
+    Public Shared Function Get_TransByTableNo(ByVal TableNo As String) As DataTable
+        Return ScreenTransactionsDataAccess.Get_TransByTableNo(TableNo)
+    End Function
+    Public Shared Function DistinctionOrderUpLoadedToScreenInDatabase(ByVal Trans_id As Integer) As Boolean
+        Return ScreenTransactionsDataAccess.DistinctionOrderUpLoadedToScreenInDatabase(Trans_id)
+    End Function
+End Class
