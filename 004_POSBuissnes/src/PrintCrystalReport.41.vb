@@ -212,7 +212,7 @@ Partial Public Class PrintCrystalReport
         Return Report
     End Function
 
-    Public Shared Function PrintAllMasterWastedAndSampleInformationReport1111(StartDate, EndDate, StarTime, EndTime, Cashier_No, Item_Barcode, Sub_Cat_ID, Tax_Per, Point_Number, MasterWS_Type, Cashier) As CrystalDecisions.CrystalReports.Engine.ReportDocument
+    Public Shared Function PrintAllMasterWastedAndSampleInformationReport(StartDate, EndDate, StarTime, EndTime, Cashier_No, Item_Barcode, Sub_Cat_ID, Tax_Per, Point_Number, MasterWS_Type, Cashier) As CrystalDecisions.CrystalReports.Engine.ReportDocument
         Dim dr As New IO.DirectoryInfo(IO.Path.Combine(Environment.CurrentDirectory, ".."))
 
         Dim CanPrint As Integer = 0

@@ -93,7 +93,7 @@ Partial Public Class PrintCrystalReport
     ''' Builds the comprehensive invoice-items report, with the same printer fallback as the daily
     ''' report.
     ''' </summary>
-    Public Shared Function ComprehensiveReport1111(SalePriceType, CasherID, PointNumber, FromDate, ToDate, StarTime, EndTime, CompanyIncludeTax, BranchNo) As ReportDocument
+    Public Shared Function ComprehensiveReport(SalePriceType, CasherID, PointNumber, FromDate, ToDate, StarTime, EndTime, CompanyIncludeTax, BranchNo) As ReportDocument
         Dim dt As New DataTable
 
         dt = SalesReportMaker.SP_Select_InvoicesItems(SalePriceType, CasherID, PointNumber, FromDate, ToDate, StarTime, EndTime, CompanyIncludeTax, BranchNo)
@@ -137,7 +137,7 @@ Partial Public Class PrintCrystalReport
     ''' Builds the staff meals report. Only the dates, user names, category and item text are passed
     ''' as parameters.
     ''' </summary>
-    Public Shared Function PrintStaffMealsReport1111(StartDat, EndDat, UserId, UserNames, categ, items) As ReportDocument
+    Public Shared Function PrintStaffMealsReport(StartDat, EndDat, UserId, UserNames, categ, items) As ReportDocument
 
         Dim dt As New DataTable
         dt = POSDataAccess.SalesReportMakerDataAcces.StaffMealsInfoForReport(StartDat, EndDat, UserId, UserNames)
@@ -230,7 +230,7 @@ Partial Public Class PrintCrystalReport
     ''' <summary>
     ''' Builds the daily totals report. It takes no parameters and sets no printer.
     ''' </summary>
-    Public Shared Function printSalesByDay1111(StartDate, EndDate, StartTime, EndTime) ' SalesReport
+    Public Shared Function printSalesByDay(StartDate, EndDate, StartTime, EndTime) ' SalesReport
 
         Dim dt As New DataTable
         Dim dtAllTaxValue As New DataTable
@@ -291,7 +291,7 @@ Partial Public Class PrintCrystalReport
     ''' <summary>
     ''' Builds the net tax report, filtered by date only.
     ''' </summary>
-    Public Shared Function printNetTax1111(StartDate, EndDate)
+    Public Shared Function printNetTax(StartDate, EndDate)
 
         Dim dt As New DataTable
         dt = POSDataAccess.SalesReportMakerDataAcces.printNetTaxReport(StartDate, EndDate)

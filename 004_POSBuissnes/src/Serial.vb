@@ -26,6 +26,9 @@ Public Class Serial
     Public Shared Function SelectPurchasesSerial(ByVal Prodact As String) As DataSet
         Return SerialDataAccess.SelectPurchasesSerial(Prodact)
     End Function
+    Public Shared Function SelectSalesReportSerial(ByVal SreialID As String, ByVal Prodact As String) As DataSet
+        Return SerialDataAccess.SelectSalesReportSerial(SreialID, Prodact)
+    End Function
     Public Shared Function SelectSalesSerial(ByVal Prodact As String, ByVal InvoiceNo As Integer) As DataSet
         Return SerialDataAccess.SelectSalesSerial(Prodact, InvoiceNo)
     End Function
