@@ -481,7 +481,7 @@ Partial Public Class frmFrontOffice
             TypePrice = 1
         End If
         If arrSetting(163) = 1 AndAlso TableNoFromRetrieve = 0 AndAlso Not ReturnInvoice Then
-            DealingWithScreenTransactions(POSBuissnes.A_SharedClass.enOrderStatus.KitchenStory.ToString, oInvoice.iInv_No, 0, frm_HoldTablesInsert.Note)
+            DealingWithScreenTransactions(POSBuissnes.A_SharedClass.enOrderStatus.InProcess.ToString, oInvoice.iInv_No, 0, frm_HoldTablesInsert.Note)
         End If
         ClearCache()
         MoneyRequired()

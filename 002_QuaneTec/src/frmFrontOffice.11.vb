@@ -40,7 +40,7 @@ Partial Public Class frmFrontOffice
         Dim ReturnResult As Boolean = False
         Dim Max_InvoiceReturn As Integer = POSBuissnes.ReturnsProduct.Get_MaxInvoiceNoReturnFromMasterInvoiceReturn
         Try
-            ReturnResult = oShared.TransferInvoicesToTax(POSBuissnes.A_SharedClass.enInvoiceTypeTransfer.ReturnInvoices, Max_InvoiceReturn)
+            ReturnResult = oShared.TransferInvoicesToTax(POSBuissnes.A_SharedClass.enInvoiceTypeTransfer.InvoiceRetrunWithoutInvoiceReference, Max_InvoiceReturn)
         Catch ex As Exception
             Debug.Print(ex.Message)
         End Try

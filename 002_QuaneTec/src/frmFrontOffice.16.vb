@@ -96,7 +96,7 @@ Partial Public Class frmFrontOffice
                             ' pushed to the screen as in progress.
                             If arrSetting(163) = 1 Then
                                 EnterNoteDriveThru(frmHoldTable.nTableNumber)
-                                DealingWithScreenTransactions(POSBuissnes.A_SharedClass.enOrderStatus.Progress.ToString.ToString, 0, frmHoldTable.nTableNumber, frm_HoldTablesInsert.Note)
+                                DealingWithScreenTransactions(POSBuissnes.A_SharedClass.enOrderStatus.InProcess.ToString, 0, frmHoldTable.nTableNumber, frm_HoldTablesInsert.Note)
                             End If
 
                             ' Tickets print only when hold printing is on and the numbering method

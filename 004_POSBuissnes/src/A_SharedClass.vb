@@ -169,6 +169,8 @@ Public Class A_SharedClass
     Public Enum enSourceOrder
         FromCash = 1
         FromHold = 2
+        Screens = 3
+        Restaurant = 4
     End Enum
 
     Public Enum enStatusSplit
@@ -179,6 +181,7 @@ Public Class A_SharedClass
     Public Enum enOrderStatus
         InProcess = 1
         Completed = 2
+        CompleteWithoutPayment = 3
     End Enum
 
 
