@@ -287,9 +287,9 @@ Public Class frmReceiptCash
             ServiceValue += Service
         Next
         If modGame.InterfaceLanguage = modGame.InterfaceArabic Then
-            form.set_DirectPrintZreport("SelesZByDayAr2", "Mass", variables.userFdate, variables.userTdate, Format(variables.userFtime, "hh:mm:ss tt"), Format(variables.userTtime, "hh:mm:ss tt"), lblCashTotal, lblBeginValue, lblDeleveryCost, lblDeleveryValue, lblPaymentValue, lblTotalReturnValue, lblTotalCostValue, txtTotalCost, " ", DiscountValue, ServiceValue, dt)
+            form.DirectPrintZreport("SelesZByDayAr2", "Mass", variables.userFdate, variables.userTdate, Format(variables.userFtime, "hh:mm:ss tt"), Format(variables.userTtime, "hh:mm:ss tt"), lblCashTotal, lblBeginValue, lblDeleveryCost, lblDeleveryValue, lblPaymentValue, lblTotalReturnValue, lblTotalCostValue, txtTotalCost, " ", DiscountValue, ServiceValue) = dt
         Else
-            form.set_DirectPrintZreport("SelesZByDayAr2", "Mass", variables.userFdate, variables.userTdate, Format(variables.userFtime, "hh:mm:ss tt"), Format(variables.userTtime, "hh:mm:ss tt"), lblCashTotal, lblBeginValue, lblDeleveryCost, lblDeleveryValue, lblPaymentValue, lblTotalReturnValue, lblTotalCostValue, txtTotalCost, " ", DiscountValue, ServiceValue, dt)
+            form.DirectPrintZreport("SelesZByDayAr2", "Mass", variables.userFdate, variables.userTdate, Format(variables.userFtime, "hh:mm:ss tt"), Format(variables.userTtime, "hh:mm:ss tt"), lblCashTotal, lblBeginValue, lblDeleveryCost, lblDeleveryValue, lblPaymentValue, lblTotalReturnValue, lblTotalCostValue, txtTotalCost, " ", DiscountValue, ServiceValue) = dt
         End If
     End Sub
     Private Sub FillExpenses(ByVal userFdate As Date, ByVal userTdate As Date, ByVal userFtime As Date, ByVal userTtime As Date, ByVal Capten_No As Integer, ByVal Pno As Integer)
@@ -503,9 +503,9 @@ Public Class frmReceiptCash
 
                 dt = POSBuissnes.SalesReportMaker.ZReading(POSBuissnes.RecepitCash.GetMaxRecepitCash - 1)
                 If modGame.InterfaceLanguage = modGame.InterfaceArabic Then
-                    frm1.set_DirectPrint("ZreadingArabic", modGame.CashPriterName, "", "", "", "", dt)
+                    frm1.DirectPrint("ZreadingArabic", modGame.CashPriterName, "", "", "", "") = dt
                 Else
-                    frm1.set_DirectPrint("Zreading", modGame.CashPriterName, "", "", "", "", dt)
+                    frm1.DirectPrint("Zreading", modGame.CashPriterName, "", "", "", "") = dt
                 End If
 
             Catch ex As Exception

@@ -20,9 +20,9 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
                     Dim dt As New DataTable
                     dt = SalesReport_CustomerCarsMaker.SalesReport(dtpStartDate.Value.ToShortDateString, dtpEndDate.Value.ToShortDateString, mtbStartTime.Text.Trim, mtbEndTime.Text.Trim)
                     If InterfaceLanguage = InterfaceArabic Then
-                        RVF.DirectPrint("TotalSalesByDayArabic", "Mass", , , , , dt)
+                        RVF.DirectPrint("TotalSalesByDayArabic", "Mass") = dt
                     Else
-                        RVF.DirectPrint("TotalSalesByDay", "Mass", , , , , dt)
+                        RVF.DirectPrint("TotalSalesByDay", "Mass") = dt
                     End If
                 Case DialogResult.No
                     Dim RVF As New frmCrystal_ReportsViewer
