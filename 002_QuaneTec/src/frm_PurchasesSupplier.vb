@@ -147,7 +147,7 @@ Public Class frm_PurchasesSupplier
         ' longer than five digits are appended in full.
         Dim SupplierObj As New Supplier(txtSupNo.Text, txtSupName.Text, txtAddress.Text, txtPhone1.Text, txtPhone2.Text, txtFax.Text, txtSupEMail.Text, txtNotes.Text, txtContactName.Text, txtContactSSN.Text, txtContactMobile.Text, txtContactEmail.Text,
                                      Val(tbDebtRoof.Text), CB_UnderTax.Checked, tbTaxNumber.Text,
-                                     CB_ُExternalSup.Checked, Val(txt_DebtCount.Text), SupplierNew.GetSuppAccSetting.ToString + txtSupNo.Text.PadLeft(5, "0"c),
+                                     CB_ُExternalSup.Checked, Val(txt_DebtCount.Text), POSBuissnes.SupplierNew.GetSuppAccSetting.ToString + txtSupNo.Text.PadLeft(5, "0"c),
                                      Account_ID, Daily_Sup, Val(tbDebtRoof.Text), Daily_Notes, Daily_Type, Op_Notes)
         ' SaveSupplier returns 0 on success, -1 for a duplicate name and 1 for failure. Any other
         ' value shows no message and falls through to the form reset at the end.
@@ -483,7 +483,7 @@ Public Class frm_PurchasesSupplier
         ' gives 14. Values beyond the Integer range raise an OverflowException.
         DebtCount = Val(txt_DebtCount.Text)
         DebtRoof = Val(tbDebtRoof.Text)
-        TransSuccess = SupplierNew.InsertSupplier(SupplierNew.GetSuppIdAcc(txtSupNo.Text, SupplierNew.GetSuppAccSetting.ToString), txtSupName.Text, txtAddress.Text, txtPhone1.Text, txtFax.Text, txtSupEMail.Text, txtNotes.Text, SupplierNew.GetSuppAccSetting.ToString,
+        TransSuccess = POSBuissnes.SupplierNew.InsertSupplier(POSBuissnes.SupplierNew.GetSuppIdAcc(txtSupNo.Text, POSBuissnes.SupplierNew.GetSuppAccSetting.ToString), txtSupName.Text, txtAddress.Text, txtPhone1.Text, txtFax.Text, txtSupEMail.Text, txtNotes.Text, POSBuissnes.SupplierNew.GetSuppAccSetting.ToString,
                                                           ForignType, DebtCount, DebtRoof)
 
         If TransSuccess Then
@@ -502,7 +502,7 @@ Public Class frm_PurchasesSupplier
         DebtCount = Val(txt_DebtCount.Text)
         ' Only name, address, first phone, fax, e-mail, notes and credit days go to the accounting
         ' copy. The credit limit is not sent on update.
-        TransSuccess = SupplierNew.UpdateSupplierAcc(SupplierNew.GetSuppIdAcc(txtSupNo.Text, SupplierNew.GetSuppAccSetting.ToString), txtSupName.Text, txtAddress.Text, txtPhone1.Text, txtFax.Text, txtSupEMail.Text, txtNotes.Text, DebtCount)
+        TransSuccess = POSBuissnes.SupplierNew.UpdateSupplierAcc(POSBuissnes.SupplierNew.GetSuppIdAcc(txtSupNo.Text, POSBuissnes.SupplierNew.GetSuppAccSetting.ToString), txtSupName.Text, txtAddress.Text, txtPhone1.Text, txtFax.Text, txtSupEMail.Text, txtNotes.Text, DebtCount)
         If TransSuccess Then
 
             Return True

@@ -84,4 +84,201 @@ Public Class User
     Public Shared Function dtGetUserLang() As DataTable
         Return UserData.dtGetUserLang()
     End Function
+    ''' <summary>
+    ''' Loads the program settings of this point (point 1 when it has none) into the callers'
+    ''' variables, in the order of the settings screen: entry N of the array is setting N + 1,
+    ''' and the passwords come from their own settings. Returns False when no settings could be
+    ''' read; the variables then keep their values.
+    ''' </summary>
+    Public Shared Function FillSettingsOfProgram(ByRef DeleteHoldPassword As String,
+            ByRef LetterInTheHold As String,
+            ByRef PricesOfItemPreTax As Integer,
+            ByRef TypeOfSystemIsRestaurant As Integer,
+            ByRef ValueOfTaxInGeneral As Double,
+            ByRef DeliveryValue As Double,
+            ByRef MaxPerOfDiscountInGeneral As Double,
+            ByRef sOpenCashPassword As String,
+            ByRef DisplayCustomerScreen As Boolean,
+            ByRef DisplayCustomerScreenPositionX As Integer,
+            ByRef DisplayCustomerScreenPositionY As Integer,
+            ByRef CashPriterName As String,
+            ByRef OpenCashType As Short,
+            ByRef AllowOpenCash As Boolean,
+            ByRef EnableCustomerDisplayCOM1 As Boolean,
+            ByRef DisplayMessagesMethod As Short,
+            ByRef EffectivenessCheckVersion As Short,
+            ByRef bckShowMsg As Boolean,
+            ByRef bckPass As String,
+            ByRef bckPath As String,
+            ByRef GSShowPurch As Boolean,
+            ByRef DiscountOnCombo As Boolean,
+            ByRef PassDiscountOnCombo As String,
+            ByRef ChangeSalePrice As Boolean,
+            ByRef PassChangeSalePrice As String,
+            ByRef ComboDiscountRate As Double,
+            ByRef ReplaceP1P2 As Boolean,
+            ByRef ShowPrice2ItemCard As Boolean,
+            ByRef HideCurrQtyAndDiff As Boolean,
+            ByRef PrintHoldBuissnes As Boolean,
+            ByRef ChangeItemQty As Boolean,
+            ByRef ValidDate As Integer,
+            ByRef CalDelValWithSalesReport As Boolean,
+            ByRef CalDelCostWithSalesReport As Boolean,
+            ByRef ComName As String,
+            ByRef SalePriceType As Integer,
+            ByRef DeliveryTaxPer As Integer,
+            ByRef FlavoreTaxPer As Integer,
+            ByRef DeliveryCostTaxPer As Integer,
+            ByRef ShowOrderSecreen As Integer,
+            ByRef OrderXPosition As Integer,
+            ByRef OrderYPosition As Integer,
+            ByRef DirectPrintToA4 As Integer,
+            ByRef A4PrinterName As String,
+            ByRef ShowScaleItems As Boolean,
+            ByRef ReturnNoDays As Integer,
+            ByRef ReturnFromInvoice As Boolean,
+            ByRef NoOfInvoiceCopys As Integer,
+            ByRef ShowSearchFromBarcode As Boolean,
+            ByRef ActiveOfferPrice As Boolean,
+            ByRef NoOfItemsPerLine As Integer,
+            ByRef ActiveSalesPoints As Boolean,
+            ByRef CurancyPointCount As String,
+            ByRef PointValue As String,
+            ByRef ShownGroupInSalesInvoice As Integer,
+            ByRef ActivePointFromItems As Boolean,
+            ByRef ActivePointFromTolals As Boolean,
+            ByRef CheckSysDate As Boolean,
+            ByRef StartTime As String,
+            ByRef EndTime As String,
+            ByRef ShowQtyBtns As Boolean,
+            ByRef AutoBackup As Boolean,
+            ByRef ToTimeDate As Integer,
+            ByRef ActiveBarcode As Boolean,
+            ByRef PrintHoldTable As Boolean,
+            ByRef PrintInClose As Boolean,
+            ByRef PerformaPrintingType As Integer,
+            ByRef SplitCustomerOrder As Boolean,
+            ByRef CloseInvoiceTableOrOrder As Boolean,
+            ByRef ActivePrinters As Boolean,
+            ByRef ActiveScreens As Boolean,
+            ByRef SaveSalePrice As Boolean,
+            ByRef TakeAwayBtn As String,
+            ByRef DeliveryBtn As String,
+            ByRef PrintTowCopys As Integer,
+            ByRef TagPrinterName As String,
+            ByRef ReturnInvoiceByCasheir As Boolean,
+            ByRef PrintInvoiceValue As Double,
+            ByRef PrintShortReportInCloseCash As Boolean,
+            ByRef PrintShilfTagType As Integer,
+            ByRef ActiveEnter As Boolean,
+            ByRef bckAccPath As String,
+            ByRef OrderInformationResolution As Integer,
+            ByRef PointTransferingServer As Integer,
+            ByRef AskNoOfVistors As Integer,
+            ByRef PrintShortFirstReportInCloseCash As Boolean,
+            ByRef FormatDecimals As String) As Boolean
+        Dim Point As Object = POSDataAccess.SharedModule.PointNumber
+        If Point Is Nothing OrElse Point.ToString = "" Then Point = 1
+        Dim s As String() = TryCast(programsettings.GetAllSettings(Point, _CompID, _BranchID), String())
+        If s Is Nothing Then Return False
+        DeleteHoldPassword = programsettings.GetHoldPassword(Point)
+        LetterInTheHold = S(s(25))
+        PricesOfItemPreTax = CInt(Val(s(31)))
+        TypeOfSystemIsRestaurant = CInt(Val(s(32)))
+        ValueOfTaxInGeneral = Val(s(33))
+        DeliveryValue = Val(s(30))
+        MaxPerOfDiscountInGeneral = Val(s(35))
+        sOpenCashPassword = programsettings.GetOpenCash(Point)
+        DisplayCustomerScreen = B(s(53))
+        DisplayCustomerScreenPositionX = CInt(Val(s(54)))
+        DisplayCustomerScreenPositionY = CInt(Val(s(55)))
+        CashPriterName = S(s(56))
+        OpenCashType = CShort(Val(s(82)))
+        AllowOpenCash = B(s(83))
+        EnableCustomerDisplayCOM1 = B(s(84))
+        DisplayMessagesMethod = CShort(Val(s(90)))
+        EffectivenessCheckVersion = CShort(Val(s(91)))
+        bckShowMsg = B(s(98))
+        bckPass = programsettings.GetPackupPassword(Point)
+        bckPath = S(s(100))
+        GSShowPurch = B(s(101))
+        DiscountOnCombo = B(s(102))
+        PassDiscountOnCombo = programsettings.GetDiscountOnComboPassword(Point)
+        ChangeSalePrice = B(s(104))
+        PassChangeSalePrice = programsettings.GetChangeSalePricePassword(Point)
+        ComboDiscountRate = Val(s(106))
+        ReplaceP1P2 = B(s(107))
+        ShowPrice2ItemCard = B(s(108))
+        HideCurrQtyAndDiff = B(s(110))
+        PrintHoldBuissnes = B(s(86))
+        ChangeItemQty = B(s(112))
+        ValidDate = CInt(Val(s(113)))
+        CalDelValWithSalesReport = B(s(114))
+        CalDelCostWithSalesReport = B(s(115))
+        ComName = S(s(116))
+        SalePriceType = CInt(Val(s(119)))
+        DeliveryTaxPer = CInt(Val(s(120)))
+        FlavoreTaxPer = CInt(Val(s(121)))
+        DeliveryCostTaxPer = CInt(Val(s(122)))
+        ShowOrderSecreen = CInt(Val(s(123)))
+        OrderXPosition = CInt(Val(s(124)))
+        OrderYPosition = CInt(Val(s(125)))
+        DirectPrintToA4 = CInt(Val(s(126)))
+        A4PrinterName = S(s(127))
+        ShowScaleItems = B(s(128))
+        ReturnNoDays = CInt(Val(s(129)))
+        ReturnFromInvoice = B(s(130))
+        NoOfInvoiceCopys = CInt(Val(s(131)))
+        ShowSearchFromBarcode = B(s(132))
+        ActiveOfferPrice = B(s(133))
+        NoOfItemsPerLine = CInt(Val(s(134)))
+        ActiveSalesPoints = B(s(137))
+        CurancyPointCount = S(s(138))
+        PointValue = S(s(139))
+        ShownGroupInSalesInvoice = CInt(Val(s(140)))
+        ActivePointFromItems = B(s(141))
+        ActivePointFromTolals = B(s(142))
+        CheckSysDate = B(s(143))
+        StartTime = S(s(146))
+        EndTime = S(s(147))
+        ShowQtyBtns = B(s(148))
+        AutoBackup = B(s(149))
+        ToTimeDate = CInt(Val(s(150)))
+        ActiveBarcode = B(s(151))
+        PrintHoldTable = B(s(86))
+        PrintInClose = B(s(155))
+        PerformaPrintingType = CInt(Val(s(156)))
+        SplitCustomerOrder = B(s(157))
+        CloseInvoiceTableOrOrder = B(s(158))
+        ActivePrinters = B(s(162))
+        ActiveScreens = B(s(163))
+        SaveSalePrice = B(s(164))
+        TakeAwayBtn = S(s(165))
+        DeliveryBtn = S(s(166))
+        PrintTowCopys = CInt(Val(s(167)))
+        TagPrinterName = S(s(168))
+        ReturnInvoiceByCasheir = B(s(169))
+        PrintInvoiceValue = Val(s(192))
+        PrintShortReportInCloseCash = B(s(193))
+        PrintShilfTagType = CInt(Val(s(109)))
+        ActiveEnter = B(s(196))
+        bckAccPath = S(s(220))
+        OrderInformationResolution = CInt(Val(s(223)))
+        PointTransferingServer = CInt(Val(s(224)))
+        AskNoOfVistors = CInt(Val(s(226)))
+        PrintShortFirstReportInCloseCash = B(s(227))
+        FormatDecimals = S(s(228))
+        Return True
+    End Function
+    Private Shared Function S(ByVal value As String) As String
+        Return If(value, "")
+    End Function
+    ''' <summary>
+    ''' A setting stored as True/False or as a number; empty is False.
+    ''' </summary>
+    Private Shared Function B(ByVal value As String) As Boolean
+        Dim result As Boolean
+        If Boolean.TryParse(value, result) Then Return result
+        Return Val(value) <> 0
+    End Function
 End Class
