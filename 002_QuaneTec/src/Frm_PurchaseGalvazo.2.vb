@@ -48,7 +48,7 @@ Partial Public Class Frm_PurchaseGalvazo
     Private SelectRowIsFamilyCombo = False
     Dim SelectedRowInGrid As Integer = 0
     Dim ifCustumerIsTaxFree As Boolean = False
-    Dim ofrmOrderInformation As New frm_OrderInformation("", "", "", "")
+    Dim ofrmOrderInformation As New frm_OrderInformation1("")
     Private AllowToSaveInvoice As Boolean = True
     Public Property RowsIndex As Integer
     Private dsInformastionserial2 As New DataSet()

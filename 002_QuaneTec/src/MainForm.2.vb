@@ -20,7 +20,7 @@ Partial Class MainForm
     Dim keyDownStrting As String = ""
 
     Dim ScreensDT As New DataTable
-    Dim ofrmOrderInformation As New frm_OrderInformation("", "", "", "")
+    Dim ofrmOrderInformation As New frm_OrderInformation1("")
     Dim ofrmOrderSecreen As New frm_OrderSecreen1X
     Dim ofrmOrderSecreen3 As New frm_OrderSecreen3
     Dim ofrmOrderSecreen4 As New frm_OrderSecreen4X

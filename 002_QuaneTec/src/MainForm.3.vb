@@ -353,7 +353,7 @@ Partial Public Class MainForm
 
     Private Sub معلوماتالموردينToolStripMenuItem_Click(sender As Object, e As EventArgs)
         If Not IsLoaded("frm_SupplierInfo") Then
-            Dim frm As New frm_SupplierInfo
+            Dim frm As New frm_PurchasesSupplier(1)
             frm.MdiParent = Me
             frm.Show()
             UnVisibleBtn()
@@ -479,7 +479,7 @@ Partial Public Class MainForm
 
     Private Sub تعريفالموردينToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles تعريفالموردينToolStripMenuItem.Click
         If Not IsLoaded("frmSupplier") Then
-            Dim frm As New frm_SupplierInfo
+            Dim frm As New frm_PurchasesSupplier(1)
             frm.MdiParent = Me
             frm.Show()
             UnVisibleBtn()

@@ -444,7 +444,7 @@ Partial Public Class frmFrontOffice
                     ' ofrm_OrderInformation to be set, and an exception from it ends up in the
                     ' log.
                     If OrderInformationResolution = 0 And IsNothing(ofrm_OrderInformation) = True Then
-                        ofrm_OrderInformation = New frm_OrderInformation(CompName, "", "", "")
+                        ofrm_OrderInformation = New frm_OrderInformation1(CompName)
                         ofrm_OrderInformation.Show()
                     ElseIf OrderInformationResolution = 1 And IsNothing(ofrm_OrderInformation) = True Then
                         ofrm_OrderInformation = New frm_OrderInformation1(CompName)

@@ -312,7 +312,7 @@ Partial Public Class frmPurchase
     Dim SelectedRowInGrid As Integer = 0
 
     Dim ifCustumerIsTaxFree As Boolean = False
-    Dim ofrmOrderInformation As New frm_OrderInformation("", "", "", "")
+    Dim ofrmOrderInformation As New frm_OrderInformation1("")
     Dim AllowToSaveInvoice As Boolean = True
     Property IsReplacePrice As Boolean
         Get

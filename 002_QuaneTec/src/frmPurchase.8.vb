@@ -154,7 +154,7 @@ Partial Public Class frmPurchase
                 End If
 
                 If DialogResult.Yes = MessageBox.Show(Msg, Titel, MessageBoxButtons.YesNo) Then
-                    Using frm As New frm_SupplierInfo
+                    Using frm As New frm_PurchasesSupplier(cmbTypePrice.SelectedValue)
                         frm.CloseWhenSave = True
                         frm.ShowDialog()
                         If frm.isDoneAndSave Then

@@ -154,7 +154,7 @@ Public Class frm_CompanyInfoSetting
         ' passed to it as its back target.
         Me.Hide()
 
-        Dim frm As New Frm_ImportProdutsFromExcel(Me)
+        Dim frm As New Frm_ImportExcel
         frm.ShowDialog()
     End Sub
 

@@ -295,18 +295,18 @@ Partial Public Class frm_Products
 
 		If CB_RelatedItems.Checked = True Then
 			If Not IsLoaded("frmRelatedMaterialOfProduct") Then
-				Dim frmRelatedSubGroup As New frm_RelatedMaterialOfProduct(True)
+				Dim frmRelatedSubGroup As New frm_RelatedMaterialOfProduct2
 				frmRelatedSubGroup.MdiParent = Me.MdiParent
 				frmRelatedSubGroup.Show()
 				frmRelatedSubGroup.btnNew_Click("", New System.EventArgs)
 
-				frmRelatedSubGroup.cmbRelatedSubGroup.Text = Me.cmbSubCatName.Text
+				frmRelatedSubGroup.cmbsubGroup.Text = Me.cmbSubCatName.Text
 				frmRelatedSubGroup.txtbarcode.Text = Me.txtP_Barcode.Text
 
 				If InterfaceLanguage = InterfaceArabic Then
-					frmRelatedSubGroup.lblRelatedItems.Text = txtP_AName.Text
+					frmRelatedSubGroup.cmbproduct2.Text = txtP_AName.Text
 				Else
-					frmRelatedSubGroup.lblRelatedItems.Text = txtP_EDesc.Text
+					frmRelatedSubGroup.cmbproduct2.Text = txtP_EDesc.Text
 				End If
 
 

@@ -75,7 +75,7 @@ Public Class frm_RelatedMaterialOfProduct2
             TreeFlavor.Nodes.Add(myNode)
         Next i
     End Sub
-    Private Sub btnNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_StripNew.Click
+    Public Sub btnNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_StripNew.Click
         EnableControls()
         ClearComponetns()
         btn_StripSave.Enabled = True
