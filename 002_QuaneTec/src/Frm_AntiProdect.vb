@@ -35,10 +35,11 @@ Public Class Frm_AntiProdect
 
         Else
             Dim dt As New DataTable
-            dt = Product.GetProdectAnti(BarcodAlter)
+            ' Type True lists the item's alternatives instead of its conflicting items.
+            dt = If([Type], Product.GetProdectAlter(BarcodAlter), Product.GetProdectAnti(BarcodAlter))
             If dt.Rows.Count > 0 Then
                 For i As Integer = 0 To dt.Rows.Count - 1
-                    gvAlternative.Rows.Add(dt.Rows(i).Item("AntiProdect"), dt.Rows(i).Item("P_ADesc"))
+                    gvAlternative.Rows.Add(If([Type], dt.Rows(i).Item(0), dt.Rows(i).Item("AntiProdect")), dt.Rows(i).Item("P_ADesc"))
 
                 Next
             End If

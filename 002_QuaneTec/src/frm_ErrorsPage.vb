@@ -36,7 +36,7 @@ Public Class frm_ErrorsPage
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         ' Zero means no password is asked.
         If PWInsertOperation = 0 Then
-            Using frm As New Frm_AddItemsII()
+            Using frm As New frm_Products()
                 frm.txtP_Barcode.Text = barcode
                 ' Ticks keep counting while the dialog is open; raising opr to 150 keeps this
                 ' notice from closing for about 150 seconds.
@@ -51,7 +51,7 @@ Public Class frm_ErrorsPage
                 ' A returned 0 skips both the match and the wrong-password message.
                 If returnval <> 0 Then
                     If returnval = PWInsertOperation Then
-                        Using frmI As New Frm_AddItemsII()
+                        Using frmI As New frm_Products()
                             frmI.txtP_Barcode.Text = barcode
                             opr = 150
                             frmI.ShowDialog()

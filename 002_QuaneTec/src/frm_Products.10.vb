@@ -237,7 +237,7 @@ Partial Public Class frm_Products
 
     Private Sub Btn_TransQty_Click(sender As Object, e As EventArgs)
         Try
-            Dim frm As New Frm_TransDetales()
+            Dim frm As New Frm_TransQty()
             frm.ShowDialog()
         Catch ex As Exception
         End Try
@@ -472,7 +472,7 @@ Partial Public Class frm_Products
 
     Private Sub Btn_Alternative_Click(sender As Object, e As EventArgs) Handles Btn_Alternative.Click
         If txtP_Barcode.Text <> String.Empty Then
-            Dim frm As New Frm_ProdactAlternative
+            Dim frm As New Frm_AntiProdect With {.Type = True}
             frm.BarcodAlter = txtP_Barcode.Text
 
             ' The saved alternatives are reused only if they belong to the barcode now shown.

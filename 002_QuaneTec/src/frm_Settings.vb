@@ -179,7 +179,7 @@ Public Class frm_Settings
     Private Sub Btn_Trans_Click(sender As Object, e As EventArgs) Handles Btn_Trans.Click
 
         Try
-            Dim _frm As New Frm_TransDetales
+            Dim _frm As New Frm_TransQty
             _frm.ShowDialog()
         Catch ex As Exception
             Dim st As String = User_ID
