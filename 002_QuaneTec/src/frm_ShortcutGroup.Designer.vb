@@ -1,0 +1,81 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
+Partial Class frm_ShortcutGroup
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()>
+    Private Sub InitializeComponent()
+        Me.gvShortcutGroup = New System.Windows.Forms.DataGridView()
+        Me.btn_Delete = New System.Windows.Forms.Button()
+        Me.btn_Close = New System.Windows.Forms.Button()
+        Me.SuspendLayout()
+        '
+        'gvShortcutGroup
+        '
+        Me.gvShortcutGroup.AllowUserToAddRows = False
+        Me.gvShortcutGroup.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.gvShortcutGroup.Location = New System.Drawing.Point(8, 8)
+        Me.gvShortcutGroup.Size = New System.Drawing.Size(600, 330)
+        Me.gvShortcutGroup.ReadOnly = True
+        Me.gvShortcutGroup.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        Me.gvShortcutGroup.Name = "gvShortcutGroup"
+        '
+        'btn_Delete
+        '
+        Me.btn_Delete.Font = New System.Drawing.Font("Tahoma", 10.0!)
+        Me.btn_Delete.Location = New System.Drawing.Point(403, 346)
+        Me.btn_Delete.Size = New System.Drawing.Size(100, 35)
+        Me.btn_Delete.Text = "Delete"
+        Me.btn_Delete.UseVisualStyleBackColor = True
+        Me.btn_Delete.Name = "btn_Delete"
+        '
+        'btn_Close
+        '
+        Me.btn_Close.Font = New System.Drawing.Font("Tahoma", 10.0!)
+        Me.btn_Close.Location = New System.Drawing.Point(508, 346)
+        Me.btn_Close.Size = New System.Drawing.Size(100, 35)
+        Me.btn_Close.Text = "Close"
+        Me.btn_Close.UseVisualStyleBackColor = True
+        Me.btn_Close.Name = "btn_Close"
+        '
+        'frm_ShortcutGroup
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(616, 390)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Shortcut Groups"
+        Me.CancelButton = Me.btn_Close
+        Me.Controls.Add(Me.btn_Close)
+        Me.Controls.Add(Me.btn_Delete)
+        Me.Controls.Add(Me.gvShortcutGroup)
+        Me.Name = "frm_ShortcutGroup"
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+
+    Friend WithEvents gvShortcutGroup As System.Windows.Forms.DataGridView
+    Friend WithEvents btn_Delete As System.Windows.Forms.Button
+    Friend WithEvents btn_Close As System.Windows.Forms.Button
+End Class
