@@ -217,6 +217,9 @@ Public Class TransferInvoiceToTax
         End Set
     End Property
 
+    ''' <summary>Set when the seller is not under tax, so the invoice is sent as an income invoice.</summary>
+    Public Property IncomeInvoice As Boolean
+
     Private Shared _ReturnInvoiceWithoutReferenceInvoice As Boolean = False
     Public Property ReturnInvoiceWithoutReferenceInvoice() As Boolean
         Get
@@ -1616,7 +1619,7 @@ Public Class TransferInvoiceToTax
         }
 
             ' Serialize the dictionary to a JSON string
-            Dim jsonString As String = JsonConvert.SerializeObject(data, Formatting.Indented)
+            Dim jsonString As String = JsonConvert.SerializeObject(data, Newtonsoft.Json.Formatting.Indented)
 
             ' Save the JSON string to a file
             Dim strFilePath As String = Directory.GetCurrentDirectory() & "\TaxFilesFolder\output.json"
