@@ -221,7 +221,7 @@ Partial Public Class frmFrontOffice
     End Sub
     Private Sub PrintReturnIncoice()
         ' Prints only when setting 202 is on and an invoice number exists.
-        If arrSetting(202) = True And InvoiceNo <> "" Then PrintTheLastRetInvoice()
+        If arrSetting(202) = True And InvoiceNo <> "" Then PrintCrystalReport.PrintTheLastReturnInvoiceBySetting()
     End Sub
     ''' <summary>
     ''' Return against an existing invoice. With ReturnInvoiceByCasheir the return is booked to the
@@ -283,7 +283,7 @@ Partial Public Class frmFrontOffice
                     UpdateLabelTheChange("ReturnProduct", "Successfully")
                     If InvoiceNo <> "" Then
                         If (arrSetting(202) = True) Then
-                            PrintTheLastRetInvoice()
+                            PrintCrystalReport.PrintTheLastReturnInvoiceBySetting()
                         End If
                     End If
                 Else

@@ -288,7 +288,7 @@ Partial Public Class frmFrontOffice
                                 lbl_LastInvoiceValue.Visible = False
                                 lbl_Change.Visible = True
                                 lbl_ChangeValue.Visible = True
-                                If InvoiceNo <> "" Then PrintTheLastRetInvoice()
+                                If InvoiceNo <> "" Then PrintCrystalReport.PrintTheLastReturnInvoiceBySetting()
                                 InvoiceNo = ""
                             Else
                                 lbl_ChangeValue.Text = SharedFunction.ChangeMessages("Failure")

@@ -7,6 +7,9 @@ Public Class ScreenTransactions
     Public Shared Function Get_AllScreenTransactions() As DataTable
         Return ScreenTransactionsDataAccess.Get_AllScreenTransactions()
     End Function
+    Public Shared Function Insert_ScreenTransaction(ByVal ScreenNo, ByVal OrderStatus, ByVal OrderDate, ByVal Inv_id, ByVal Table_No, ByVal Point_id, ByVal Comp_id, ByVal Branch_id, ByVal Note) As Boolean
+        Return ScreenTransactionsDataAccess.Insert_ScreenTransaction(ScreenNo, OrderStatus, OrderDate, Inv_id, Table_No, Point_id, Comp_id, Branch_id, Note)
+    End Function
     Public Shared Function Delete_OldScreenTransaction() As Boolean
         Return ScreenTransactionsDataAccess.Delete_OldScreenTransaction()
     End Function
