@@ -85,8 +85,8 @@ Public Class User
         Return UserData.dtGetUserLang()
     End Function
     ''' <summary>
-    ''' Loads the program settings of this point (point 1 when it has none) into the callers'
-    ''' variables, in the order of the settings screen: entry N of the array is setting N + 1,
+    ''' Loads the program settings of point 1, the point whose rows UserData.FillSettingsOfProgram
+    ''' reads, into the callers' variables, in the order of the settings screen: entry N of the array is setting N + 1,
     ''' and the passwords come from their own settings. Returns False when no settings could be
     ''' read; the variables then keep their values.
     ''' </summary>
@@ -177,8 +177,7 @@ Public Class User
             ByRef AskNoOfVistors As Integer,
             ByRef PrintShortFirstReportInCloseCash As Boolean,
             ByRef FormatDecimals As String) As Boolean
-        Dim Point As Object = POSDataAccess.SharedModule.PointNumber
-        If Point Is Nothing OrElse Point.ToString = "" Then Point = 1
+        Dim Point As Integer = 1
         Dim s As String() = TryCast(programsettings.GetAllSettings(Point, _CompID, _BranchID), String())
         If s Is Nothing Then Return False
         DeleteHoldPassword = programsettings.GetHoldPassword(Point)

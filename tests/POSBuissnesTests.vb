@@ -1,0 +1,92 @@
+Imports System.IO
+Imports POSBuissnes
+
+' The business classes that the program's screens call, each on the wizard's database through
+' the data layer, with the company and branch that the login screen sets.
+<Collection("WizardDatabase")>
+Public Class POSBuissnesTests
+    Private ReadOnly db As WizardDatabase
+
+    Public Sub New(db As WizardDatabase)
+        Me.db = db
+        Directory.SetCurrentDirectory(db.Folder)
+        PrintCrystalReport.r_CompID = 1
+        PrintCrystalReport.r_BranchID = 1
+        User._CompID = 1
+        User._BranchID = 1
+    End Sub
+
+    <Fact>
+    Public Sub LoginFindsTheUserOnlyWithItsPasswordAndReadsItsRights()
+        Assert.Equal(0, User.GetUserInformations_ByIDAndPassword(1, "wrong", 1, 1).Tables(0).Rows.Count)
+        Assert.Equal("Admin", User.GetUserInformations_ByIDAndPassword(1, "123", 1, 1).Tables(0).Rows(0)("User_Full_Name"))
+        Dim rights = User.GetUserPermissionInformations_ByID(1, 1, 1).Tables(0)
+        Assert.True(CBool(rights.Rows(0)("AllowOpenCash")))
+        Assert.Equal(0, User.GetUserPermissionInformations_ByID(99, 1, 1).Tables(0).Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub LoginLoadsThePointSettingsIntoTheScreensVariables()
+        Dim v(86) As Object
+        Dim s = CType(programsettings.GetAllSettings(1, 1, 1), String())
+        Dim formatDecimals As String = "", cashPrinter As String = "", letter As String = ""
+        Dim ok = User.FillSettingsOfProgram(v(0), letter, v(2), v(3), v(4), v(5), v(6), v(7), v(8), v(9), v(10), cashPrinter, v(12), v(13), v(14), v(15), v(16), v(17), v(18), v(19),
+            v(20), v(21), v(22), v(23), v(24), v(25), v(26), v(27), v(28), v(29), v(30), v(31), v(32), v(33), v(34), v(35), v(36), v(37), v(38), v(39),
+            v(40), v(41), v(42), v(43), v(44), v(45), v(46), v(47), v(48), v(49), v(50), v(51), v(52), v(53), v(54), v(55), v(56), v(57), v(58), v(59),
+            v(60), v(61), v(62), v(63), v(64), v(65), v(66), v(67), v(68), v(69), v(70), v(71), v(72), v(73), v(74), v(75), v(76), v(77), v(78), v(79),
+            v(80), v(81), v(82), v(83), v(84), v(85), formatDecimals)
+        Assert.True(ok)
+        Assert.Equal(s(228), formatDecimals)
+        Assert.Equal(s(56), cashPrinter)
+        Assert.Equal(s(25), letter)
+    End Sub
+
+    <Fact>
+    Public Sub PointsCardIsOpenedAndItsTotalReplaced()
+        Assert.False(SysPoints.IsCustomerhasPoints("PC-77"))
+        Assert.True(SysPoints.Insert_PointsForCustomer("PC-77", 12.5D))
+        Assert.True(SysPoints.IsCustomerhasPoints("PC-77"))
+        Assert.True(SysPoints.Update_PointsForCustomer("PC-77", 20D))
+        Assert.Equal(20D, SysPoints.Get_PointsValue("PC-77"))
+    End Sub
+
+    <Fact>
+    Public Sub NewPurchaseInvoiceTakesTheNextNumberAndIsListed()
+        Dim before = Purchase.GetMaxPurchaseNo()
+        Purchase.PNo = 0
+        Assert.True(Purchase.AddNew_MasterPurchase(1, 1, 1, 1, 1, 1, 7, 1, 1, -1, -1, -1, 1, 50, 0, New DataTable, "S-1", "", False, False, Date.Today, 0, True, False, Nothing, Nothing, False))
+        Assert.Equal(before + 1, Purchase.GetMaxPurchaseNo())
+        Assert.Contains(Purchase.dtAllMasterPurchasess().Rows.Cast(Of DataRow)(), Function(r) CInt(r("Purchase_No")) = before + 1)
+    End Sub
+
+    <Fact>
+    Public Sub CashReceiptTakesTheNextNumberAndCountsInItsDay()
+        Dim no = RecepitCash.GetMaxRecepitCash()
+        RecepitCash.SaveRecepitCash(no, Date.Now, 1, 1, 75.25, "", "1", "80", 100, 0)
+        Assert.Equal(no + 1, RecepitCash.GetMaxRecepitCash())
+        Assert.Equal(75.25, RecepitCash.GetValueOfReceiptValue(Date.Today.ToShortDateString, Date.Today.ToShortDateString, "00:00", "23:59"))
+    End Sub
+
+    <Fact>
+    Public Sub SmsSettingIsSavedAndListed()
+        Assert.Equal(0, SMS.InsertSMS(True, 7, "Your order is ready", "", "10:30", 2))
+        Dim row = SMS.GetData().Rows.Cast(Of DataRow)().Single(Function(r) CInt(r("KeyNo")) = 7)
+        Assert.Equal("Your order is ready", row("MsgText"))
+    End Sub
+
+    <Fact>
+    Public Sub OrderSentToTheScreensIsListedUntilCompleted()
+        Assert.True(ScreenTransactions.Insert_ScreenTransaction(1, A_SharedClass.enOrderStatus.InProcess.ToString, Date.Now, 0, 12, 1, 1, 1, "no onions"))
+        Dim order = ScreenTransactions.Get_AllScreenTransactions().Rows.Cast(Of DataRow)().Single(Function(r) CInt(r("Table_No")) = 12)
+        Assert.Equal("no onions", order("Notes"))
+        Assert.Equal(1, ScreenTransactions.Get_TransByTableNo("12").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub SerialBoughtOnAPurchaseIsFoundByThatPurchase()
+        Assert.Equal(0, Serial.AddSerialMove("SN-5001", "0", "900", "0", "0", "BAR-1"))
+        Assert.Equal("SN-5001", Serial.EditSerial(900).Tables(0).Rows(0)("SerialNumberID").ToString.Trim)
+        Assert.Equal(0, Serial.DeleteSerialMove(900))
+        Assert.Equal(0, Serial.EditSerial(900).Tables(0).Rows.Count)
+    End Sub
+End Class
