@@ -1,92 +1,129 @@
-Imports System.IO
+Imports System.Data.SqlClient
 Imports POSBuissnes
 
-' The business classes that the program's screens call, each on the wizard's database through
-' the data layer, with the company and branch that the login screen sets.
-<Collection("WizardDatabase")>
+' 004 through its own classes, on a database of its own made by SqlServerFixture (the SQL Server
+' stand-in). The program holds company 1, branch 1 in PrintCrystalReport.r_CompID/r_BranchID.
+<Collection("WorkingFolder")>
 Public Class POSBuissnesTests
-    Private ReadOnly db As WizardDatabase
+    Implements IClassFixture(Of SqlServerFixture)
+    Private ReadOnly fx As SqlServerFixture
 
-    Public Sub New(db As WizardDatabase)
-        Me.db = db
-        Directory.SetCurrentDirectory(db.Folder)
+    Public Sub New(fixture As SqlServerFixture)
+        fx = fixture
         PrintCrystalReport.r_CompID = 1
         PrintCrystalReport.r_BranchID = 1
-        User._CompID = 1
-        User._BranchID = 1
+    End Sub
+
+    ' The lines of the sales screen's grid, as Invoice reads them.
+    Private Shared Function Lines(ParamArray items As Object()()) As DataTable
+        Dim t As New DataTable()
+        For Each c In {"Barcode", "ItemName", "G_ID", "Unit_No", "Quantity", "Services", "SalePrice", "P2", "P_Cost", "Discount", "Tax", "P_ID",
+                       "Price_Type", "NumberOfPrint", "OldHoldNumber", "QtyInHold", "isFamilyCombo", "IsReplP1P2", "IndexRow", "OfferQty", "OfferPrice"}
+            t.Columns.Add(c, GetType(Object))
+        Next
+        Dim i = 0
+        For Each it In items
+            i += 1
+            ' barcode, name, quantity, price
+            t.Rows.Add(it(0), it(1), 1, 1, it(2), 0, it(3), 0, 1, 0, 15, i, 1, DBNull.Value, DBNull.Value, DBNull.Value, False, False, i, 0, 0)
+        Next
+        Return t
+    End Function
+
+    Private Sub Exec(sql As String)
+        fx.InFolder(Sub()
+                        Using con As New SqlConnection(POSDataAccess.SharedModule.ConStr(False)), cmd As New SqlCommand(sql, con)
+                            con.Open()
+                            cmd.ExecuteNonQuery()
+                        End Using
+                    End Sub)
     End Sub
 
     <Fact>
-    Public Sub LoginFindsTheUserOnlyWithItsPasswordAndReadsItsRights()
-        Assert.Equal(0, User.GetUserInformations_ByIDAndPassword(1, "wrong", 1, 1).Tables(0).Rows.Count)
-        Assert.Equal("Admin", User.GetUserInformations_ByIDAndPassword(1, "123", 1, 1).Tables(0).Rows(0)("User_Full_Name"))
-        Dim rights = User.GetUserPermissionInformations_ByID(1, 1, 1).Tables(0)
-        Assert.True(CBool(rights.Rows(0)("AllowOpenCash")))
-        Assert.Equal(0, User.GetUserPermissionInformations_ByID(99, 1, 1).Tables(0).Rows.Count)
+    Public Sub SaleIsSavedAndReadBackThroughInvoice()
+        fx.InFolder(Sub()
+                        Dim inv As New Invoice With {.iCompany_No = 1, .iBranch_No = 1, .iCashier_No = 1}
+                        Dim saved = inv.AddNew_SalveInv(Lines({"1001", "Tea", 2, 5.5}, {"1002", "Cake", 1, 12}), 1, 0, "", 0, 1, "", "", "0", "0", "0", 0, "", 0, 1, 100000, 0, "", "", "",
+                                                        False, "0", False, iPaymenttype:=1, OBranchNo:=1)
+                        Assert.Equal(1, saved)
+                        Dim master = Invoice.GetInvoiceMasterInformationByInvNO(inv.iInv_No, 1, 1)
+                        Assert.Equal(1, master.Rows.Count)
+                        Dim slave = Invoice.GetInvoiceSlaveInformationByInvNO(inv.iInv_No, 1, 1)
+                        Assert.Equal({"1001", "1002"}, slave.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Item_Barcode"))).OrderBy(Function(s) s).ToArray())
+                    End Sub)
     End Sub
 
     <Fact>
-    Public Sub LoginLoadsThePointSettingsIntoTheScreensVariables()
-        Dim v(86) As Object
-        Dim s = CType(programsettings.GetAllSettings(1, 1, 1), String())
-        Dim formatDecimals As String = "", cashPrinter As String = "", letter As String = ""
-        Dim ok = User.FillSettingsOfProgram(v(0), letter, v(2), v(3), v(4), v(5), v(6), v(7), v(8), v(9), v(10), cashPrinter, v(12), v(13), v(14), v(15), v(16), v(17), v(18), v(19),
-            v(20), v(21), v(22), v(23), v(24), v(25), v(26), v(27), v(28), v(29), v(30), v(31), v(32), v(33), v(34), v(35), v(36), v(37), v(38), v(39),
-            v(40), v(41), v(42), v(43), v(44), v(45), v(46), v(47), v(48), v(49), v(50), v(51), v(52), v(53), v(54), v(55), v(56), v(57), v(58), v(59),
-            v(60), v(61), v(62), v(63), v(64), v(65), v(66), v(67), v(68), v(69), v(70), v(71), v(72), v(73), v(74), v(75), v(76), v(77), v(78), v(79),
-            v(80), v(81), v(82), v(83), v(84), v(85), formatDecimals)
-        Assert.True(ok)
-        Assert.Equal(s(228), formatDecimals)
-        Assert.Equal(s(56), cashPrinter)
-        Assert.Equal(s(25), letter)
+    Public Sub HeldOrderKeepsItsLinesVisitorsAndTotalUntilClosed()
+        fx.InFolder(Sub()
+                        Dim hold As New Hold_Table With {.hHold_Number = 7, .hHold_Status = False, .hVisitorNo = 3, .UserID = 1}
+                        hold.Update_Status_HoldTable(1, 1, 100000)
+                        Dim inv As New Invoice With {.iTable_No = 7}
+                        inv.AddNew_SlaveTable(Lines({"2001", "Soup", 2, 4}, {"2002", "Bread", 1, 1.5}), "", False, 7, 1, 1)
+
+                        Assert.Equal(2, Hold_Table.Get_SlaveTableByHoldNo(7).Rows.Count)
+                        Assert.Equal(3, Hold_Table.Get_VisitorNo(7))
+                        Dim total = Hold_Table.GetSumOfTablesValues().Select("Table_No = 7")
+                        Assert.Equal(9.5, CDbl(total(0)("SumTotal")), 3)
+
+                        Hold_Table.Update_StatusByHoldNo(7)
+                        Assert.Equal(0, Hold_Table.Get_VisitorNo(7))
+                    End Sub)
+    End Sub
+
+    ' The licence check reads this point's row of AuthorityToUseTheProgram.
+    Private Sub LicenceRow(values As String)
+        Exec("DELETE FROM AuthorityToUseTheProgram; DELETE FROM Points_Informations; INSERT INTO Points_Informations (Point_ID) VALUES (1);" &
+             If(values Is Nothing, "", " INSERT INTO AuthorityToUseTheProgram (Point_Number, StartDateCode, LastWorktDateCode, ActivationCode, RemittanceCode) VALUES (1, " & values & ")"))
+    End Sub
+
+    ' A date in the program's own date-code form (Security.GenerateStartDateCode for another day).
+    Private Shared Function DateCode(d As Date) As String
+        Dim day = (d.Day + 5) * 2, month = (d.Month + 4) * 2
+        Return CStr(d.Year * 2 + month - day) & CStr(month) & CStr(day)
+    End Function
+
+    <Fact>
+    Public Sub WithoutALicenceRowTheProgramIsNotActive()
+        LicenceRow(Nothing)
+        fx.InFolder(Sub()
+                        Assert.Equal(-3000, Security.AuthorityToUseTheProgramInformation())
+                        Assert.False(Security.ActivateOrNot())
+                    End Sub)
     End Sub
 
     <Fact>
-    Public Sub PointsCardIsOpenedAndItsTotalReplaced()
-        Assert.False(SysPoints.IsCustomerhasPoints("PC-77"))
-        Assert.True(SysPoints.Insert_PointsForCustomer("PC-77", 12.5D))
-        Assert.True(SysPoints.IsCustomerhasPoints("PC-77"))
-        Assert.True(SysPoints.Update_PointsForCustomer("PC-77", 20D))
-        Assert.Equal(20D, SysPoints.Get_PointsValue("PC-77"))
+    Public Sub WithoutAnActivationCodeTheProgramIsNotActive()
+        LicenceRow("'" & DateCode(Date.Today) & "', '" & DateCode(Date.Today) & "', NULL, '12345'")
+        fx.InFolder(Sub() Assert.Equal(-2000, Security.AuthorityToUseTheProgramInformation()))
     End Sub
 
     <Fact>
-    Public Sub NewPurchaseInvoiceTakesTheNextNumberAndIsListed()
-        Dim before = Purchase.GetMaxPurchaseNo()
-        Purchase.PNo = 0
-        Assert.True(Purchase.AddNew_MasterPurchase(1, 1, 1, 1, 1, 1, 7, 1, 1, -1, -1, -1, 1, 50, 0, New DataTable, "S-1", "", False, False, Date.Today, 0, True, False, Nothing, Nothing, False))
-        Assert.Equal(before + 1, Purchase.GetMaxPurchaseNo())
-        Assert.Contains(Purchase.dtAllMasterPurchasess().Rows.Cast(Of DataRow)(), Function(r) CInt(r("Purchase_No")) = before + 1)
+    Public Sub AClockSetBackBeforTheLastRunStopsTheProgram()
+        LicenceRow("'" & DateCode(Date.Today.AddDays(-10)) & "', '" & DateCode(Date.Today.AddDays(3)) & "', '1', '12345'")
+        fx.InFolder(Sub()
+                        Assert.Equal(-1000, Security.AuthorityToUseTheProgramInformation())
+                        Assert.False(Security.ActivateOrNot())
+                    End Sub)
     End Sub
 
     <Fact>
-    Public Sub CashReceiptTakesTheNextNumberAndCountsInItsDay()
-        Dim no = RecepitCash.GetMaxRecepitCash()
-        RecepitCash.SaveRecepitCash(no, Date.Now, 1, 1, 75.25, "", "1", "80", 100, 0)
-        Assert.Equal(no + 1, RecepitCash.GetMaxRecepitCash())
-        Assert.Equal(75.25, RecepitCash.GetValueOfReceiptValue(Date.Today.ToShortDateString, Date.Today.ToShortDateString, "00:00", "23:59"))
+    Public Sub SavedInvoiceIsPrintedToTheSpool()
+        Dim spool = IO.Path.Combine(fx.Folder, "spool")
+        Environment.SetEnvironmentVariable("POS_SPOOL", spool)
+        Exec("IF NOT EXISTS (SELECT 1 FROM Points_Informations WHERE Point_ID = 1) INSERT INTO Points_Informations (Point_ID) VALUES (1); " &
+             "INSERT INTO Company_Informations (Comp_ID, Comp_AName, Comp_EName, Comp_UnderTax) VALUES (1, N'متجر', N'Corner shop', 1); " &
+             "INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_Price1, P_Unit_No, CompID, BranchID) VALUES (3001, N'3001', N'عصير', N'Juice', 2, 1, 1, 1)")
+        fx.InFolder(Sub()
+                        Dim inv As New Invoice With {.iCompany_No = 1, .iBranch_No = 1, .iCashier_No = 1}
+                        Assert.Equal(1, inv.AddNew_SalveInv(Lines({"3001", "Juice", 3, 2}), 1, 0, "", 0, 1, "", "", "0", "0", "0", 0, "", 0, 1, 100000, 0, "", "", "",
+                                                            False, "0", False, iPaymenttype:=1, OBranchNo:=1))
+                        Dim point = CInt(Invoice.GetInvoiceMasterInformationByInvNO(inv.iInv_No, 1, 1).Rows(0)("point_No"))
+                        PrintCrystalReport.PrintDetailsOfInvoiceByInvoiceID(inv.iInv_No, False, "", point, True, 1, 1)
+                    End Sub)
+        Dim printed = IO.Directory.GetFiles(spool)
+        Assert.Single(printed)
+        Assert.Contains("3001", IO.File.ReadAllText(printed(0)))
     End Sub
 
-    <Fact>
-    Public Sub SmsSettingIsSavedAndListed()
-        Assert.Equal(0, SMS.InsertSMS(True, 7, "Your order is ready", "", "10:30", 2))
-        Dim row = SMS.GetData().Rows.Cast(Of DataRow)().Single(Function(r) CInt(r("KeyNo")) = 7)
-        Assert.Equal("Your order is ready", row("MsgText"))
-    End Sub
-
-    <Fact>
-    Public Sub OrderSentToTheScreensIsListedUntilCompleted()
-        Assert.True(ScreenTransactions.Insert_ScreenTransaction(1, A_SharedClass.enOrderStatus.InProcess.ToString, Date.Now, 0, 12, 1, 1, 1, "no onions"))
-        Dim order = ScreenTransactions.Get_AllScreenTransactions().Rows.Cast(Of DataRow)().Single(Function(r) CInt(r("Table_No")) = 12)
-        Assert.Equal("no onions", order("Notes"))
-        Assert.Equal(1, ScreenTransactions.Get_TransByTableNo("12").Rows.Count)
-    End Sub
-
-    <Fact>
-    Public Sub SerialBoughtOnAPurchaseIsFoundByThatPurchase()
-        Assert.Equal(0, Serial.AddSerialMove("SN-5001", "0", "900", "0", "0", "BAR-1"))
-        Assert.Equal("SN-5001", Serial.EditSerial(900).Tables(0).Rows(0)("SerialNumberID").ToString.Trim)
-        Assert.Equal(0, Serial.DeleteSerialMove(900))
-        Assert.Equal(0, Serial.EditSerial(900).Tables(0).Rows.Count)
-    End Sub
 End Class
