@@ -43,7 +43,7 @@ Public Class frm_Giftvoucher
             txtChequeNo.Visible = True
             lbl_ChequeNo.Visible = True
             txtChequeNo.Focus()
-            paymentType = PaymentTypes.Cheque ' return the right value if the user choose cheque mode
+            paymentType = frmPayment.PaymentsTypes.Cheque ' return the right value if the user choose cheque mode
 
         Else
             txtChequeNo.Visible = False
@@ -58,7 +58,7 @@ Public Class frm_Giftvoucher
             cmbCustomerName.Visible = False
             cmbCustomerName.SelectedIndex = -1
             txtCustomerNo.Focus()
-            paymentType = PaymentTypes.Credit ' return the right value if the user choose credit mode
+            paymentType = frmPayment.PaymentsTypes.Credit ' return the right value if the user choose credit mode
 
         Else
             txtCustomerNo.Visible = False
@@ -72,13 +72,13 @@ Public Class frm_Giftvoucher
     End Sub
 
     Private Sub RBVISA_CheckedChanged(sender As Object, e As EventArgs) Handles RB_VISA.CheckedChanged
-        paymentType = PaymentTypes.Visa
+        paymentType = frmPayment.PaymentsTypes.Visa
     End Sub
     Private Sub RBCash_CheckedChanged(sender As Object, e As EventArgs) Handles RB_Cash.CheckedChanged
-        paymentType = PaymentTypes.Cash
+        paymentType = frmPayment.PaymentsTypes.Cash
     End Sub
     Private Sub RBMaster_CheckedChanged(sender As Object, e As EventArgs) Handles RB_Master.CheckedChanged
-        paymentType = PaymentTypes.Master
+        paymentType = frmPayment.PaymentsTypes.Master
     End Sub
 
     Private Sub frmGiftvoucher_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
