@@ -212,12 +212,12 @@ Partial Public Class PrintCrystalReport
         Return Report
     End Function
 
-    Public Shared Function PrintAllMasterWastedAndSampleInformationReport1111(StartDate, EndDate, StarTime, EndTime, Cashier_No, Item_Barcode, Sub_Cat_ID, Tax_Per, Point_Number, MasterWS_Type, Cashier) As CrystalDecisions.CrystalReports.Engine.ReportDocument
+    Public Shared Function PrintAllMasterWastedAndSampleInformationReport(StartDate, EndDate, StarTime, EndTime, Cashier_No, Item_Barcode, Sub_Cat_ID, Tax_Per, Point_Number, MasterWS_Type, Cashier) As CrystalDecisions.CrystalReports.Engine.ReportDocument
         Dim dr As New IO.DirectoryInfo(IO.Path.Combine(Environment.CurrentDirectory, ".."))
 
         Dim CanPrint As Integer = 0
         Dim dt As New DataTable
-        dt = SalesReportMakerDataAcces.dtAllMasterWastedAndSampleInformationForReport(StartDate, EndDate, StarTime, EndTime, Cashier_No, Item_Barcode, Sub_Cat_ID, Tax_Per, Point_Number, MasterWS_Type)
+        dt = SalesReportMakerDataAcces.dtAllMasterWastedAndSampleInformationForReport(StartDate, EndDate, StarTime, EndTime, Cashier_No, Item_Barcode, Sub_Cat_ID, Tax_Per, Point_Number, MasterWS_Type, r_CompID, r_BranchID)
         Dim Report As New CrystalDecisions.CrystalReports.Engine.ReportDocument
 
         If SharedModule.PrintInvoiceLanguage = 1 Then
