@@ -28,7 +28,7 @@ Partial Class MainForm
     Friend WithEvents TimerScreen1 As Timer
     Friend WithEvents lblInvoiceNumber As Label
     Friend WithEvents flag As Label
-    Friend WithEvents DataSet11 As DataSet17
+    Friend WithEvents DataSet11 As DataSet16
     Friend WithEvents الايجاراتToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem_Rental As ToolStripMenuItem
     Friend WithEvents CashDrawar As ToolStripMenuItem

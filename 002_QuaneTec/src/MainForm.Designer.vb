@@ -191,7 +191,7 @@ Partial Class MainForm
         Me.Column5 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.Column1 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.Btn_Alerts = New System.Windows.Forms.PictureBox()
-        Me.DataSet11 = New QuaneTec.DataSet17()
+        Me.DataSet11 = New QuaneTec.DataSet16()
         Me.Panel1 = New System.Windows.Forms.Panel()
         Me.MenuStrip1.SuspendLayout()
         Me.FlowLayoutPanel1.SuspendLayout()

@@ -1,0 +1,39 @@
+Imports CrystalDecisions.CrystalReports.Engine
+
+''' <summary>
+''' Typed wrapper over the SelesZByDayAr2.rpt layout.
+''' </summary>
+Public Class SelesZByDayAr2
+    Inherits ReportClass
+
+    Public Sub New()
+        MyBase.New()
+    End Sub
+
+    Public Overrides Property ResourceName() As String
+        Get
+            Return "SelesZByDayAr2.rpt"
+        End Get
+        Set(ByVal value As String)
+            ' do nothing
+        End Set
+    End Property
+
+    Public Overrides Property NewGenerator() As Boolean
+        Get
+            Return True
+        End Get
+        Set(ByVal value As Boolean)
+            ' do nothing
+        End Set
+    End Property
+
+    Public Overrides Property FullResourceName() As String
+        Get
+            Return "QuaneTec.SelesZByDayAr2.rpt"
+        End Get
+        Set(ByVal value As String)
+            ' do nothing
+        End Set
+    End Property
+End Class

@@ -1,0 +1,39 @@
+Imports CrystalDecisions.CrystalReports.Engine
+
+''' <summary>
+''' Typed wrapper over the TotalSalesByDay.rpt layout.
+''' </summary>
+Public Class TotalSalesByDay
+    Inherits ReportClass
+
+    Public Sub New()
+        MyBase.New()
+    End Sub
+
+    Public Overrides Property ResourceName() As String
+        Get
+            Return "TotalSalesByDay.rpt"
+        End Get
+        Set(ByVal value As String)
+            ' do nothing
+        End Set
+    End Property
+
+    Public Overrides Property NewGenerator() As Boolean
+        Get
+            Return True
+        End Get
+        Set(ByVal value As Boolean)
+            ' do nothing
+        End Set
+    End Property
+
+    Public Overrides Property FullResourceName() As String
+        Get
+            Return "QuaneTec.TotalSalesByDay.rpt"
+        End Get
+        Set(ByVal value As String)
+            ' do nothing
+        End Set
+    End Property
+End Class
