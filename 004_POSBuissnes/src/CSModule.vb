@@ -1,7 +1,7 @@
 Imports POSDataAccess.PointOfSalesData
 Imports POSDataAccess.SharedModule
 Imports System.IO
-Module CSModule
+Public Module CSModule
     Public _DeliveryValue As Integer
     Public IsRestart As Boolean = False
 
