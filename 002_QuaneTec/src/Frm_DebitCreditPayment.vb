@@ -141,14 +141,14 @@ Public Class Frm_DebitCreditPayment
             SumUpIntegrationMethods.expiryYear = txtYear.Text.Trim
             SumUpIntegrationMethods.cvvNumber = txtCVV2.Text.Trim
         Else
-            SumUpSharedComponent.amount = amount
-            SumUpSharedComponent.currency = "USD"
-            SumUpSharedComponent.email = "payments@store.example"
-            SumUpSharedComponent._name = String.Format("{0} {1}", firstname, lastname)
-            SumUpSharedComponent.number = txtCardNo.Text.Trim
-            SumUpSharedComponent.expiryMonth = txtMotnth.Text.Trim
-            SumUpSharedComponent.expiryYear = txtYear.Text.Trim
-            SumUpSharedComponent.cvvNumber = txtCVV2.Text.Trim
+            SumUpIntegrationMethods.amount = amount
+            SumUpIntegrationMethods.currency = "USD"
+            SumUpIntegrationMethods.email = "payments@store.example"
+            SumUpIntegrationMethods._name = String.Format("{0} {1}", firstname, lastname)
+            SumUpIntegrationMethods.number = txtCardNo.Text.Trim
+            SumUpIntegrationMethods.expiryMonth = txtMotnth.Text.Trim
+            SumUpIntegrationMethods.expiryYear = txtYear.Text.Trim
+            SumUpIntegrationMethods.cvvNumber = txtCVV2.Text.Trim
         End If
         ' For both payment types, these are the values SumUpIntegrationMethods holds when
         ' GenerateCode runs. The name comes from txtFullName rather than firstname and lastname.

@@ -59,7 +59,7 @@ Partial Public Class frmFrontOffice
     Private Sub frmFrontOffice_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
 
         If ActiveScreens = True Then
-            If PosFromTxt(CompID, LocalBranchNo) = "1" Then
+            If POSDataAccess.SharedModule.PosFromTxt(CompID, LocalBranchNo) = "1" Then
                 Dim pF1KEY, pF1KP, pF2KEY, pF2KP, pF3KEY, pF3KP, pF4KEY, pF4KP, pF5KEY, pF5KP, pF6KEY, pF6KP As Keys
                 Dim pF1P5, pF2P5, pF3P5, pF4P5, pF5P5, pF6P5 As Keys
                 ' If a setting is empty or does not parse, TryParse leaves its key as Keys.None.
