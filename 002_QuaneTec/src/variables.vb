@@ -32,4 +32,9 @@ Public Module variables
     Public Dnote As String = "", Dadress As String = "", Dinssuer As String = ""
     Public IPAdress As String = "", DBName As String = ""
     Public DTabelCustmerID As Integer
+
+    ' The rental installment that frm_Rental hands to frm_ReceiptVoucher (VoucherType 1 while it is
+    ' open): its number, date, value and row, and the customer's row.
+    Public VoucherType As Integer, VoucherNo As Integer, VoucherID As Integer, VoucherCustommerNo As Integer
+    Public Voucherdate As Date, VoucherValue As Double
 End Module
