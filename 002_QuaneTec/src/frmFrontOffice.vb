@@ -272,7 +272,7 @@ Partial Public Class frmFrontOffice
     Public keyDownStrting2 As String
     Dim PressF5 As Boolean
     Dim IsZeroPrice As Boolean
-    Dim mypath As DirectoryInfo, RunPahe As DirectoryInfo
+    Dim mypath As New DirectoryInfo(IO.Path.Combine(Environment.CurrentDirectory, "..")), RunPahe As New DirectoryInfo(IO.Path.Combine(Environment.CurrentDirectory, "."))
     ''' <summary>
     ''' All nine are Integer, because the As clause applies to every name in the list. As fields,
     ''' their values persist between calls and are shared by every method that uses them, so two
@@ -642,6 +642,12 @@ Partial Public Class frmFrontOffice
     Dim UpDownNumX, UpDownNumY As Short
     Public MouseDepressed As Boolean
     Public SourceInvoiceFromRePrint As Boolean
+    ' The hold table of the current sale (a retrieved or split one) and the invoice being edited.
+    Dim TableNoFromRetrieve As Integer, OldHoldNO As Integer = -1, OldhVisitorNo As Integer = -1, btnPrintProfoma As Integer
+    Dim IsSplitAndMarge As Boolean
+    Dim EditInvoiceNo As Integer
+    Dim BarCodeFirst As String
+    Dim LineNo As Integer
     Dim flowPanelPoint As Point
     Dim TimeStartSeconds As Integer
     Dim TimeMoveSeconds As Date
