@@ -89,4 +89,13 @@ Public Class BusinessClassesTests
         Assert.Equal(0, Serial.DeleteSerialMove(900))
         Assert.Equal(0, Serial.EditSerial(900).Tables(0).Rows.Count)
     End Sub
+    <Fact>
+    Public Sub ClosingTotalsCountOnlyTheInvoicesOfThePeriodAndPoint()
+        For Each inv In {(701, New Date(2024, 6, 1, 9, 0, 0), 1, 5, 3), (702, New Date(2024, 6, 1, 18, 0, 0), 2, 7, 2), (703, New Date(2024, 6, 3, 9, 0, 0), 1, 11, 4)}
+            db.Scalar($"INSERT INTO MasterInvoice (Invoice_No, point_No, Branch_No, Company_No, Sell_Date, Sell_Time, Customer_No, payment_type_No, Paid_Value, PointValue, VisitorNo) VALUES ({inv.Item1}, {inv.Item3}, 1, 1, '{inv.Item2:yyyy-MM-dd}', '{inv.Item2:yyyy-MM-dd HH:mm:ss}', 1, 1, 10, {inv.Item4}, {inv.Item5})")
+        Next
+        Dim day = New Date(2024, 6, 1).ToShortDateString
+        Assert.Equal(12, CInt(SalesReportMaker.dtAllPointValueData(day, day, ":", ":", -1, -1, -1, -1, -1, "Select All", 0, 0, -1, -1, "", False, 1).Rows(0)("PointValue")))
+        Assert.Equal(3, CInt(SalesReportMaker.GetAllVisitors(day, day, "00:00", "12:00", -1, -1, -1, -1, -1, "Select All", 0, 0, 1, -1, 0).Rows(0)("Vositors")))
+    End Sub
 End Class
