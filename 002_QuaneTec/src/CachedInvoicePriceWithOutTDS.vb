@@ -19,7 +19,7 @@ Public Class CachedInvoicePriceWithOutTDS
 #Region "NoDesigner"
 #Region "ICachedReport Members"
     Public Overridable Function CreateReport() As ReportDocument Implements ICachedReport.CreateReport
-        Dim rpt As POSBuissnes.InvoicePriceWithOutTDS = New POSBuissnes.InvoicePriceWithOutTDS
+        Dim rpt As InvoicePriceWithOutTDS = New InvoicePriceWithOutTDS
         ' The report gets this component's Site, so it sits in the same container as the wrapper.
         rpt.Site = Me.Site
         Return rpt

@@ -19,7 +19,7 @@ Public Class CachedInvoicePriceWithOutTDSArabic
 #Region "NoDesigner"
 #Region "ICachedReport Members"
     Public Overridable Function CreateReport() As ReportDocument Implements ICachedReport.CreateReport
-        Dim rpt As POSBuissnes.InvoicePriceWithOutTDSArabic = New POSBuissnes.InvoicePriceWithOutTDSArabic
+        Dim rpt As InvoicePriceWithOutTDSArabic = New InvoicePriceWithOutTDSArabic
         ' The report gets this component's Site, so it sits in the same container as the wrapper.
         rpt.Site = Me.Site
         Return rpt

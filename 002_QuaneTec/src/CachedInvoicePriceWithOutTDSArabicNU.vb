@@ -20,7 +20,7 @@ Public Class CachedInvoicePriceWithOutTDSArabicNU
 #Region "NoDesigner"
 #Region "ICachedReport Members"
     Public Overridable Function CreateReport() As ReportDocument Implements ICachedReport.CreateReport
-        Dim rpt As POSBuissnes.InvoicePriceWithOutTDSArabicNU = New POSBuissnes.InvoicePriceWithOutTDSArabicNU
+        Dim rpt As InvoicePriceWithOutTDSArabicNU = New InvoicePriceWithOutTDSArabicNU
         ' The report gets this component's Site, so it sits in the same container as the wrapper.
         rpt.Site = Me.Site
         Return rpt

@@ -19,7 +19,7 @@ Public Class CachedInvoicePriceWithOutTDSNU
 #Region "NoDesigner"
 #Region "ICachedReport Members"
     Public Overridable Function CreateReport() As ReportDocument Implements ICachedReport.CreateReport
-        Dim rpt As POSBuissnes.InvoicePriceWithOutTDSNU = New POSBuissnes.InvoicePriceWithOutTDSNU
+        Dim rpt As InvoicePriceWithOutTDSNU = New InvoicePriceWithOutTDSNU
         ' The report gets this component's Site, so it sits in the same container as the wrapper.
         rpt.Site = Me.Site
         Return rpt
