@@ -22,23 +22,23 @@ Partial Class Frm_Dispatch
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
-        Me.lbl_Orders = New System.Windows.Forms.Label()
+        Me.lbl_Order = New System.Windows.Forms.Label()
         Me.gvOrders = New System.Windows.Forms.DataGridView()
-        Me.lbl_Drivers = New System.Windows.Forms.Label()
+        Me.lbl_Driver = New System.Windows.Forms.Label()
         Me.cmbDrivers = New System.Windows.Forms.ComboBox()
-        Me.btn_Assign = New System.Windows.Forms.Button()
+        Me.btnAssign = New System.Windows.Forms.Button()
         Me.gvDrivers = New System.Windows.Forms.DataGridView()
         Me.btn_Refresh = New System.Windows.Forms.Button()
-        Me.btn_Exit = New System.Windows.Forms.Button()
+        Me.btn_Close = New System.Windows.Forms.Button()
         Me.SuspendLayout()
         '
-        'lbl_Orders
+        'lbl_Order
         '
-        Me.lbl_Orders.Font = New System.Drawing.Font("Tahoma", 10.0!)
-        Me.lbl_Orders.Location = New System.Drawing.Point(8, 8)
-        Me.lbl_Orders.Size = New System.Drawing.Size(200, 23)
-        Me.lbl_Orders.Text = "Orders"
-        Me.lbl_Orders.Name = "lbl_Orders"
+        Me.lbl_Order.Font = New System.Drawing.Font("Tahoma", 10.0!)
+        Me.lbl_Order.Location = New System.Drawing.Point(8, 8)
+        Me.lbl_Order.Size = New System.Drawing.Size(200, 23)
+        Me.lbl_Order.Text = "Orders"
+        Me.lbl_Order.Name = "lbl_Order"
         '
         'gvOrders
         '
@@ -50,13 +50,13 @@ Partial Class Frm_Dispatch
         Me.gvOrders.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.gvOrders.Name = "gvOrders"
         '
-        'lbl_Drivers
+        'lbl_Driver
         '
-        Me.lbl_Drivers.Font = New System.Drawing.Font("Tahoma", 10.0!)
-        Me.lbl_Drivers.Location = New System.Drawing.Point(540, 8)
-        Me.lbl_Drivers.Size = New System.Drawing.Size(200, 23)
-        Me.lbl_Drivers.Text = "Drivers"
-        Me.lbl_Drivers.Name = "lbl_Drivers"
+        Me.lbl_Driver.Font = New System.Drawing.Font("Tahoma", 10.0!)
+        Me.lbl_Driver.Location = New System.Drawing.Point(540, 8)
+        Me.lbl_Driver.Size = New System.Drawing.Size(200, 23)
+        Me.lbl_Driver.Text = "Drivers"
+        Me.lbl_Driver.Name = "lbl_Driver"
         '
         'cmbDrivers
         '
@@ -66,14 +66,14 @@ Partial Class Frm_Dispatch
         Me.cmbDrivers.Size = New System.Drawing.Size(260, 24)
         Me.cmbDrivers.Name = "cmbDrivers"
         '
-        'btn_Assign
+        'btnAssign
         '
-        Me.btn_Assign.Font = New System.Drawing.Font("Tahoma", 10.0!)
-        Me.btn_Assign.Location = New System.Drawing.Point(540, 66)
-        Me.btn_Assign.Size = New System.Drawing.Size(260, 35)
-        Me.btn_Assign.Text = "Assign"
-        Me.btn_Assign.UseVisualStyleBackColor = True
-        Me.btn_Assign.Name = "btn_Assign"
+        Me.btnAssign.Font = New System.Drawing.Font("Tahoma", 10.0!)
+        Me.btnAssign.Location = New System.Drawing.Point(540, 66)
+        Me.btnAssign.Size = New System.Drawing.Size(260, 35)
+        Me.btnAssign.Text = "Assign"
+        Me.btnAssign.UseVisualStyleBackColor = True
+        Me.btnAssign.Name = "btnAssign"
         '
         'gvDrivers
         '
@@ -94,14 +94,14 @@ Partial Class Frm_Dispatch
         Me.btn_Refresh.UseVisualStyleBackColor = True
         Me.btn_Refresh.Name = "btn_Refresh"
         '
-        'btn_Exit
+        'btn_Close
         '
-        Me.btn_Exit.Font = New System.Drawing.Font("Tahoma", 10.0!)
-        Me.btn_Exit.Location = New System.Drawing.Point(700, 376)
-        Me.btn_Exit.Size = New System.Drawing.Size(100, 35)
-        Me.btn_Exit.Text = "Exit"
-        Me.btn_Exit.UseVisualStyleBackColor = True
-        Me.btn_Exit.Name = "btn_Exit"
+        Me.btn_Close.Font = New System.Drawing.Font("Tahoma", 10.0!)
+        Me.btn_Close.Location = New System.Drawing.Point(700, 376)
+        Me.btn_Close.Size = New System.Drawing.Size(100, 35)
+        Me.btn_Close.Text = "Exit"
+        Me.btn_Close.UseVisualStyleBackColor = True
+        Me.btn_Close.Name = "btn_Close"
         '
         'Frm_Dispatch
         '
@@ -113,27 +113,27 @@ Partial Class Frm_Dispatch
         Me.MinimizeBox = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Dispatch"
-        Me.CancelButton = Me.btn_Exit
-        Me.Controls.Add(Me.btn_Exit)
+        Me.CancelButton = Me.btn_Close
+        Me.Controls.Add(Me.btn_Close)
         Me.Controls.Add(Me.btn_Refresh)
         Me.Controls.Add(Me.gvDrivers)
-        Me.Controls.Add(Me.btn_Assign)
+        Me.Controls.Add(Me.btnAssign)
         Me.Controls.Add(Me.cmbDrivers)
-        Me.Controls.Add(Me.lbl_Drivers)
+        Me.Controls.Add(Me.lbl_Driver)
         Me.Controls.Add(Me.gvOrders)
-        Me.Controls.Add(Me.lbl_Orders)
+        Me.Controls.Add(Me.lbl_Order)
         Me.Name = "Frm_Dispatch"
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
     End Sub
 
-    Friend WithEvents lbl_Orders As System.Windows.Forms.Label
+    Friend WithEvents lbl_Order As System.Windows.Forms.Label
     Friend WithEvents gvOrders As System.Windows.Forms.DataGridView
-    Friend WithEvents lbl_Drivers As System.Windows.Forms.Label
+    Friend WithEvents lbl_Driver As System.Windows.Forms.Label
     Friend WithEvents cmbDrivers As System.Windows.Forms.ComboBox
-    Friend WithEvents btn_Assign As System.Windows.Forms.Button
+    Friend WithEvents btnAssign As System.Windows.Forms.Button
     Friend WithEvents gvDrivers As System.Windows.Forms.DataGridView
     Friend WithEvents btn_Refresh As System.Windows.Forms.Button
-    Friend WithEvents btn_Exit As System.Windows.Forms.Button
+    Friend WithEvents btn_Close As System.Windows.Forms.Button
 End Class

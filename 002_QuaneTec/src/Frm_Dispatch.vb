@@ -27,7 +27,7 @@ Public Class Frm_Dispatch
         cmbDrivers.ValueMember = "ID"
     End Sub
 
-    Private Sub btn_Assign_Click(sender As Object, e As EventArgs) Handles btn_Assign.Click
+    Private Sub btnAssign_Click(sender As Object, e As EventArgs) Handles btnAssign.Click
         If cmbDrivers.SelectedValue Is Nothing OrElse gvOrders.SelectedRows.Count = 0 Then Exit Sub
         Dim ObjInvoice As New Invoice()
         For Each row As DataGridViewRow In gvOrders.SelectedRows
@@ -65,7 +65,7 @@ Public Class Frm_Dispatch
         FillData()
     End Sub
 
-    Private Sub btn_Exit_Click(sender As Object, e As EventArgs) Handles btn_Exit.Click
+    Private Sub btn_Close_Click(sender As Object, e As EventArgs) Handles btn_Close.Click
         Me.Close()
     End Sub
 End Class

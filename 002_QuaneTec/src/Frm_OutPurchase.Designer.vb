@@ -32,13 +32,13 @@ Partial Class Frm_OutPurchase
         Me.txtClearance = New System.Windows.Forms.TextBox()
         Me.lbl_Transportation = New System.Windows.Forms.Label()
         Me.txtTransportation = New System.Windows.Forms.TextBox()
-        Me.lbl_Workers = New System.Windows.Forms.Label()
+        Me.lblWorkers = New System.Windows.Forms.Label()
         Me.txtWorkers = New System.Windows.Forms.TextBox()
         Me.lbl_Tax = New System.Windows.Forms.Label()
         Me.txtTax = New System.Windows.Forms.TextBox()
-        Me.lbl_Storage = New System.Windows.Forms.Label()
+        Me.lblStorage = New System.Windows.Forms.Label()
         Me.txtStorage = New System.Windows.Forms.TextBox()
-        Me.lbl_SortedBy = New System.Windows.Forms.Label()
+        Me.lblSortedBy = New System.Windows.Forms.Label()
         Me.cmbSortedBy = New System.Windows.Forms.ComboBox()
         Me.btn_Save = New System.Windows.Forms.Button()
         Me.btn_Close = New System.Windows.Forms.Button()
@@ -119,13 +119,13 @@ Partial Class Frm_OutPurchase
         Me.txtTransportation.Size = New System.Drawing.Size(220, 24)
         Me.txtTransportation.Name = "txtTransportation"
         '
-        'lbl_Workers
+        'lblWorkers
         '
-        Me.lbl_Workers.Font = New System.Drawing.Font("Tahoma", 10.0!)
-        Me.lbl_Workers.Location = New System.Drawing.Point(10, 184)
-        Me.lbl_Workers.Size = New System.Drawing.Size(110, 23)
-        Me.lbl_Workers.Text = "Workers"
-        Me.lbl_Workers.Name = "lbl_Workers"
+        Me.lblWorkers.Font = New System.Drawing.Font("Tahoma", 10.0!)
+        Me.lblWorkers.Location = New System.Drawing.Point(10, 184)
+        Me.lblWorkers.Size = New System.Drawing.Size(110, 23)
+        Me.lblWorkers.Text = "Workers"
+        Me.lblWorkers.Name = "lblWorkers"
         '
         'txtWorkers
         '
@@ -149,13 +149,13 @@ Partial Class Frm_OutPurchase
         Me.txtTax.Size = New System.Drawing.Size(220, 24)
         Me.txtTax.Name = "txtTax"
         '
-        'lbl_Storage
+        'lblStorage
         '
-        Me.lbl_Storage.Font = New System.Drawing.Font("Tahoma", 10.0!)
-        Me.lbl_Storage.Location = New System.Drawing.Point(10, 252)
-        Me.lbl_Storage.Size = New System.Drawing.Size(110, 23)
-        Me.lbl_Storage.Text = "Storage"
-        Me.lbl_Storage.Name = "lbl_Storage"
+        Me.lblStorage.Font = New System.Drawing.Font("Tahoma", 10.0!)
+        Me.lblStorage.Location = New System.Drawing.Point(10, 252)
+        Me.lblStorage.Size = New System.Drawing.Size(110, 23)
+        Me.lblStorage.Text = "Storage"
+        Me.lblStorage.Name = "lblStorage"
         '
         'txtStorage
         '
@@ -164,13 +164,13 @@ Partial Class Frm_OutPurchase
         Me.txtStorage.Size = New System.Drawing.Size(220, 24)
         Me.txtStorage.Name = "txtStorage"
         '
-        'lbl_SortedBy
+        'lblSortedBy
         '
-        Me.lbl_SortedBy.Font = New System.Drawing.Font("Tahoma", 10.0!)
-        Me.lbl_SortedBy.Location = New System.Drawing.Point(10, 286)
-        Me.lbl_SortedBy.Size = New System.Drawing.Size(110, 23)
-        Me.lbl_SortedBy.Text = "Spread by"
-        Me.lbl_SortedBy.Name = "lbl_SortedBy"
+        Me.lblSortedBy.Font = New System.Drawing.Font("Tahoma", 10.0!)
+        Me.lblSortedBy.Location = New System.Drawing.Point(10, 286)
+        Me.lblSortedBy.Size = New System.Drawing.Size(110, 23)
+        Me.lblSortedBy.Text = "Spread by"
+        Me.lblSortedBy.Name = "lblSortedBy"
         '
         'cmbSortedBy
         '
@@ -212,13 +212,13 @@ Partial Class Frm_OutPurchase
         Me.Controls.Add(Me.btn_Close)
         Me.Controls.Add(Me.btn_Save)
         Me.Controls.Add(Me.cmbSortedBy)
-        Me.Controls.Add(Me.lbl_SortedBy)
+        Me.Controls.Add(Me.lblSortedBy)
         Me.Controls.Add(Me.txtStorage)
-        Me.Controls.Add(Me.lbl_Storage)
+        Me.Controls.Add(Me.lblStorage)
         Me.Controls.Add(Me.txtTax)
         Me.Controls.Add(Me.lbl_Tax)
         Me.Controls.Add(Me.txtWorkers)
-        Me.Controls.Add(Me.lbl_Workers)
+        Me.Controls.Add(Me.lblWorkers)
         Me.Controls.Add(Me.txtTransportation)
         Me.Controls.Add(Me.lbl_Transportation)
         Me.Controls.Add(Me.txtClearance)
@@ -245,13 +245,13 @@ Partial Class Frm_OutPurchase
     Friend WithEvents txtClearance As System.Windows.Forms.TextBox
     Friend WithEvents lbl_Transportation As System.Windows.Forms.Label
     Friend WithEvents txtTransportation As System.Windows.Forms.TextBox
-    Friend WithEvents lbl_Workers As System.Windows.Forms.Label
+    Friend WithEvents lblWorkers As System.Windows.Forms.Label
     Friend WithEvents txtWorkers As System.Windows.Forms.TextBox
     Friend WithEvents lbl_Tax As System.Windows.Forms.Label
     Friend WithEvents txtTax As System.Windows.Forms.TextBox
-    Friend WithEvents lbl_Storage As System.Windows.Forms.Label
+    Friend WithEvents lblStorage As System.Windows.Forms.Label
     Friend WithEvents txtStorage As System.Windows.Forms.TextBox
-    Friend WithEvents lbl_SortedBy As System.Windows.Forms.Label
+    Friend WithEvents lblSortedBy As System.Windows.Forms.Label
     Friend WithEvents cmbSortedBy As System.Windows.Forms.ComboBox
     Friend WithEvents btn_Save As System.Windows.Forms.Button
     Friend WithEvents btn_Close As System.Windows.Forms.Button

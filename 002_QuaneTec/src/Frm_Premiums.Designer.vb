@@ -26,9 +26,9 @@ Partial Class Frm_Premiums
         Me.cmbCustomer = New System.Windows.Forms.ComboBox()
         Me.lbl_Total = New System.Windows.Forms.Label()
         Me.txtSalePrice = New System.Windows.Forms.TextBox()
-        Me.lbl_FirstPaid = New System.Windows.Forms.Label()
+        Me.lbl_FirstPayValue = New System.Windows.Forms.Label()
         Me.txtFirstPaid = New System.Windows.Forms.TextBox()
-        Me.lbl_PremiumCounts = New System.Windows.Forms.Label()
+        Me.lbl_PremiumCount = New System.Windows.Forms.Label()
         Me.txtPremiumCounts = New System.Windows.Forms.TextBox()
         Me.lbl_DatePermiums = New System.Windows.Forms.Label()
         Me.dtpPremiumDate = New System.Windows.Forms.DateTimePicker()
@@ -71,13 +71,13 @@ Partial Class Frm_Premiums
         Me.txtSalePrice.ReadOnly = True
         Me.txtSalePrice.Name = "txtSalePrice"
         '
-        'lbl_FirstPaid
+        'lbl_FirstPayValue
         '
-        Me.lbl_FirstPaid.Font = New System.Drawing.Font("Tahoma", 10.0!)
-        Me.lbl_FirstPaid.Location = New System.Drawing.Point(10, 82)
-        Me.lbl_FirstPaid.Size = New System.Drawing.Size(110, 23)
-        Me.lbl_FirstPaid.Text = "First payment"
-        Me.lbl_FirstPaid.Name = "lbl_FirstPaid"
+        Me.lbl_FirstPayValue.Font = New System.Drawing.Font("Tahoma", 10.0!)
+        Me.lbl_FirstPayValue.Location = New System.Drawing.Point(10, 82)
+        Me.lbl_FirstPayValue.Size = New System.Drawing.Size(110, 23)
+        Me.lbl_FirstPayValue.Text = "First payment"
+        Me.lbl_FirstPayValue.Name = "lbl_FirstPayValue"
         '
         'txtFirstPaid
         '
@@ -86,13 +86,13 @@ Partial Class Frm_Premiums
         Me.txtFirstPaid.Size = New System.Drawing.Size(220, 24)
         Me.txtFirstPaid.Name = "txtFirstPaid"
         '
-        'lbl_PremiumCounts
+        'lbl_PremiumCount
         '
-        Me.lbl_PremiumCounts.Font = New System.Drawing.Font("Tahoma", 10.0!)
-        Me.lbl_PremiumCounts.Location = New System.Drawing.Point(10, 116)
-        Me.lbl_PremiumCounts.Size = New System.Drawing.Size(110, 23)
-        Me.lbl_PremiumCounts.Text = "Instalments"
-        Me.lbl_PremiumCounts.Name = "lbl_PremiumCounts"
+        Me.lbl_PremiumCount.Font = New System.Drawing.Font("Tahoma", 10.0!)
+        Me.lbl_PremiumCount.Location = New System.Drawing.Point(10, 116)
+        Me.lbl_PremiumCount.Size = New System.Drawing.Size(110, 23)
+        Me.lbl_PremiumCount.Text = "Instalments"
+        Me.lbl_PremiumCount.Name = "lbl_PremiumCount"
         '
         'txtPremiumCounts
         '
@@ -179,9 +179,9 @@ Partial Class Frm_Premiums
         Me.Controls.Add(Me.dtpPremiumDate)
         Me.Controls.Add(Me.lbl_DatePermiums)
         Me.Controls.Add(Me.txtPremiumCounts)
-        Me.Controls.Add(Me.lbl_PremiumCounts)
+        Me.Controls.Add(Me.lbl_PremiumCount)
         Me.Controls.Add(Me.txtFirstPaid)
-        Me.Controls.Add(Me.lbl_FirstPaid)
+        Me.Controls.Add(Me.lbl_FirstPayValue)
         Me.Controls.Add(Me.txtSalePrice)
         Me.Controls.Add(Me.lbl_Total)
         Me.Controls.Add(Me.cmbCustomer)
@@ -196,9 +196,9 @@ Partial Class Frm_Premiums
     Friend WithEvents cmbCustomer As System.Windows.Forms.ComboBox
     Friend WithEvents lbl_Total As System.Windows.Forms.Label
     Friend WithEvents txtSalePrice As System.Windows.Forms.TextBox
-    Friend WithEvents lbl_FirstPaid As System.Windows.Forms.Label
+    Friend WithEvents lbl_FirstPayValue As System.Windows.Forms.Label
     Friend WithEvents txtFirstPaid As System.Windows.Forms.TextBox
-    Friend WithEvents lbl_PremiumCounts As System.Windows.Forms.Label
+    Friend WithEvents lbl_PremiumCount As System.Windows.Forms.Label
     Friend WithEvents txtPremiumCounts As System.Windows.Forms.TextBox
     Friend WithEvents lbl_DatePermiums As System.Windows.Forms.Label
     Friend WithEvents dtpPremiumDate As System.Windows.Forms.DateTimePicker

@@ -24,7 +24,7 @@ Partial Class frmPayment3
     Private Sub InitializeComponent()
         Me.lbl_Supplier = New System.Windows.Forms.Label()
         Me.cmbSuppliersNames = New System.Windows.Forms.ComboBox()
-        Me.lbl_VoucherType = New System.Windows.Forms.Label()
+        Me.lblVoucherType = New System.Windows.Forms.Label()
         Me.cmbVoucherType = New System.Windows.Forms.ComboBox()
         Me.lbl_PaymentType = New System.Windows.Forms.Label()
         Me.cmbPayType = New System.Windows.Forms.ComboBox()
@@ -32,7 +32,7 @@ Partial Class frmPayment3
         Me.cmbStore = New System.Windows.Forms.ComboBox()
         Me.lbl_ToStore = New System.Windows.Forms.Label()
         Me.cmbToStore = New System.Windows.Forms.ComboBox()
-        Me.lbl_SupplierInvoiceNumber = New System.Windows.Forms.Label()
+        Me.lbl_SuppInvNo = New System.Windows.Forms.Label()
         Me.txtSupplierInvoiceNumber = New System.Windows.Forms.TextBox()
         Me.lbl_ChequeNo = New System.Windows.Forms.Label()
         Me.txtChequeNo = New System.Windows.Forms.TextBox()
@@ -57,13 +57,13 @@ Partial Class frmPayment3
         Me.cmbSuppliersNames.Size = New System.Drawing.Size(220, 24)
         Me.cmbSuppliersNames.Name = "cmbSuppliersNames"
         '
-        'lbl_VoucherType
+        'lblVoucherType
         '
-        Me.lbl_VoucherType.Font = New System.Drawing.Font("Tahoma", 10.0!)
-        Me.lbl_VoucherType.Location = New System.Drawing.Point(10, 48)
-        Me.lbl_VoucherType.Size = New System.Drawing.Size(110, 23)
-        Me.lbl_VoucherType.Text = "Voucher"
-        Me.lbl_VoucherType.Name = "lbl_VoucherType"
+        Me.lblVoucherType.Font = New System.Drawing.Font("Tahoma", 10.0!)
+        Me.lblVoucherType.Location = New System.Drawing.Point(10, 48)
+        Me.lblVoucherType.Size = New System.Drawing.Size(110, 23)
+        Me.lblVoucherType.Text = "Voucher"
+        Me.lblVoucherType.Name = "lblVoucherType"
         '
         'cmbVoucherType
         '
@@ -121,13 +121,13 @@ Partial Class frmPayment3
         Me.cmbToStore.Size = New System.Drawing.Size(220, 24)
         Me.cmbToStore.Name = "cmbToStore"
         '
-        'lbl_SupplierInvoiceNumber
+        'lbl_SuppInvNo
         '
-        Me.lbl_SupplierInvoiceNumber.Font = New System.Drawing.Font("Tahoma", 10.0!)
-        Me.lbl_SupplierInvoiceNumber.Location = New System.Drawing.Point(10, 184)
-        Me.lbl_SupplierInvoiceNumber.Size = New System.Drawing.Size(110, 23)
-        Me.lbl_SupplierInvoiceNumber.Text = "Supplier invoice"
-        Me.lbl_SupplierInvoiceNumber.Name = "lbl_SupplierInvoiceNumber"
+        Me.lbl_SuppInvNo.Font = New System.Drawing.Font("Tahoma", 10.0!)
+        Me.lbl_SuppInvNo.Location = New System.Drawing.Point(10, 184)
+        Me.lbl_SuppInvNo.Size = New System.Drawing.Size(110, 23)
+        Me.lbl_SuppInvNo.Text = "Supplier invoice"
+        Me.lbl_SuppInvNo.Name = "lbl_SuppInvNo"
         '
         'txtSupplierInvoiceNumber
         '
@@ -203,7 +203,7 @@ Partial Class frmPayment3
         Me.Controls.Add(Me.txtChequeNo)
         Me.Controls.Add(Me.lbl_ChequeNo)
         Me.Controls.Add(Me.txtSupplierInvoiceNumber)
-        Me.Controls.Add(Me.lbl_SupplierInvoiceNumber)
+        Me.Controls.Add(Me.lbl_SuppInvNo)
         Me.Controls.Add(Me.cmbToStore)
         Me.Controls.Add(Me.lbl_ToStore)
         Me.Controls.Add(Me.cmbStore)
@@ -211,7 +211,7 @@ Partial Class frmPayment3
         Me.Controls.Add(Me.cmbPayType)
         Me.Controls.Add(Me.lbl_PaymentType)
         Me.Controls.Add(Me.cmbVoucherType)
-        Me.Controls.Add(Me.lbl_VoucherType)
+        Me.Controls.Add(Me.lblVoucherType)
         Me.Controls.Add(Me.cmbSuppliersNames)
         Me.Controls.Add(Me.lbl_Supplier)
         Me.Name = "frmPayment3"
@@ -222,7 +222,7 @@ Partial Class frmPayment3
 
     Friend WithEvents lbl_Supplier As System.Windows.Forms.Label
     Friend WithEvents cmbSuppliersNames As System.Windows.Forms.ComboBox
-    Friend WithEvents lbl_VoucherType As System.Windows.Forms.Label
+    Friend WithEvents lblVoucherType As System.Windows.Forms.Label
     Friend WithEvents cmbVoucherType As System.Windows.Forms.ComboBox
     Friend WithEvents lbl_PaymentType As System.Windows.Forms.Label
     Friend WithEvents cmbPayType As System.Windows.Forms.ComboBox
@@ -230,7 +230,7 @@ Partial Class frmPayment3
     Friend WithEvents cmbStore As System.Windows.Forms.ComboBox
     Friend WithEvents lbl_ToStore As System.Windows.Forms.Label
     Friend WithEvents cmbToStore As System.Windows.Forms.ComboBox
-    Friend WithEvents lbl_SupplierInvoiceNumber As System.Windows.Forms.Label
+    Friend WithEvents lbl_SuppInvNo As System.Windows.Forms.Label
     Friend WithEvents txtSupplierInvoiceNumber As System.Windows.Forms.TextBox
     Friend WithEvents lbl_ChequeNo As System.Windows.Forms.Label
     Friend WithEvents txtChequeNo As System.Windows.Forms.TextBox

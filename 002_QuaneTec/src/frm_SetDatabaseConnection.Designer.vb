@@ -24,7 +24,7 @@ Partial Class frm_SetDatabaseConnection
     Private Sub InitializeComponent()
         Me.lbl_ServerName = New System.Windows.Forms.Label()
         Me.txtServerName = New System.Windows.Forms.TextBox()
-        Me.lbl_ServerPassword = New System.Windows.Forms.Label()
+        Me.lbl_Password = New System.Windows.Forms.Label()
         Me.txtServerPassword = New System.Windows.Forms.TextBox()
         Me.lbl_DBName = New System.Windows.Forms.Label()
         Me.txtDBName = New System.Windows.Forms.TextBox()
@@ -47,13 +47,13 @@ Partial Class frm_SetDatabaseConnection
         Me.txtServerName.Size = New System.Drawing.Size(220, 24)
         Me.txtServerName.Name = "txtServerName"
         '
-        'lbl_ServerPassword
+        'lbl_Password
         '
-        Me.lbl_ServerPassword.Font = New System.Drawing.Font("Tahoma", 10.0!)
-        Me.lbl_ServerPassword.Location = New System.Drawing.Point(10, 48)
-        Me.lbl_ServerPassword.Size = New System.Drawing.Size(110, 23)
-        Me.lbl_ServerPassword.Text = "Password"
-        Me.lbl_ServerPassword.Name = "lbl_ServerPassword"
+        Me.lbl_Password.Font = New System.Drawing.Font("Tahoma", 10.0!)
+        Me.lbl_Password.Location = New System.Drawing.Point(10, 48)
+        Me.lbl_Password.Size = New System.Drawing.Size(110, 23)
+        Me.lbl_Password.Text = "Password"
+        Me.lbl_Password.Name = "lbl_Password"
         '
         'txtServerPassword
         '
@@ -112,7 +112,7 @@ Partial Class frm_SetDatabaseConnection
         Me.Controls.Add(Me.txtDBName)
         Me.Controls.Add(Me.lbl_DBName)
         Me.Controls.Add(Me.txtServerPassword)
-        Me.Controls.Add(Me.lbl_ServerPassword)
+        Me.Controls.Add(Me.lbl_Password)
         Me.Controls.Add(Me.txtServerName)
         Me.Controls.Add(Me.lbl_ServerName)
         Me.Name = "frm_SetDatabaseConnection"
@@ -123,7 +123,7 @@ Partial Class frm_SetDatabaseConnection
 
     Friend WithEvents lbl_ServerName As System.Windows.Forms.Label
     Friend WithEvents txtServerName As System.Windows.Forms.TextBox
-    Friend WithEvents lbl_ServerPassword As System.Windows.Forms.Label
+    Friend WithEvents lbl_Password As System.Windows.Forms.Label
     Friend WithEvents txtServerPassword As System.Windows.Forms.TextBox
     Friend WithEvents lbl_DBName As System.Windows.Forms.Label
     Friend WithEvents txtDBName As System.Windows.Forms.TextBox

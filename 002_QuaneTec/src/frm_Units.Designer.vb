@@ -23,13 +23,13 @@ Partial Class frm_Units
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
         Me.gvUnits = New System.Windows.Forms.DataGridView()
-        Me.lbl_UnitNo = New System.Windows.Forms.Label()
+        Me.lbl_No = New System.Windows.Forms.Label()
         Me.txtUnitNo = New System.Windows.Forms.TextBox()
         Me.lbl_ArName = New System.Windows.Forms.Label()
         Me.txtUnitADesc = New System.Windows.Forms.TextBox()
         Me.lbl_EnName = New System.Windows.Forms.Label()
         Me.txtUnitEDesc = New System.Windows.Forms.TextBox()
-        Me.btn_New = New System.Windows.Forms.Button()
+        Me.btn_Clear = New System.Windows.Forms.Button()
         Me.btn_Save = New System.Windows.Forms.Button()
         Me.btn_Delete = New System.Windows.Forms.Button()
         Me.btn_Close = New System.Windows.Forms.Button()
@@ -45,13 +45,13 @@ Partial Class frm_Units
         Me.gvUnits.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.gvUnits.Name = "gvUnits"
         '
-        'lbl_UnitNo
+        'lbl_No
         '
-        Me.lbl_UnitNo.Font = New System.Drawing.Font("Tahoma", 10.0!)
-        Me.lbl_UnitNo.Location = New System.Drawing.Point(8, 268)
-        Me.lbl_UnitNo.Size = New System.Drawing.Size(100, 23)
-        Me.lbl_UnitNo.Text = "No."
-        Me.lbl_UnitNo.Name = "lbl_UnitNo"
+        Me.lbl_No.Font = New System.Drawing.Font("Tahoma", 10.0!)
+        Me.lbl_No.Location = New System.Drawing.Point(8, 268)
+        Me.lbl_No.Size = New System.Drawing.Size(100, 23)
+        Me.lbl_No.Text = "No."
+        Me.lbl_No.Name = "lbl_No"
         '
         'txtUnitNo
         '
@@ -91,14 +91,14 @@ Partial Class frm_Units
         Me.txtUnitEDesc.Size = New System.Drawing.Size(225, 24)
         Me.txtUnitEDesc.Name = "txtUnitEDesc"
         '
-        'btn_New
+        'btn_Clear
         '
-        Me.btn_New.Font = New System.Drawing.Font("Tahoma", 10.0!)
-        Me.btn_New.Location = New System.Drawing.Point(8, 370)
-        Me.btn_New.Size = New System.Drawing.Size(80, 35)
-        Me.btn_New.Text = "New"
-        Me.btn_New.UseVisualStyleBackColor = True
-        Me.btn_New.Name = "btn_New"
+        Me.btn_Clear.Font = New System.Drawing.Font("Tahoma", 10.0!)
+        Me.btn_Clear.Location = New System.Drawing.Point(8, 370)
+        Me.btn_Clear.Size = New System.Drawing.Size(80, 35)
+        Me.btn_Clear.Text = "New"
+        Me.btn_Clear.UseVisualStyleBackColor = True
+        Me.btn_Clear.Name = "btn_Clear"
         '
         'btn_Save
         '
@@ -141,13 +141,13 @@ Partial Class frm_Units
         Me.Controls.Add(Me.btn_Close)
         Me.Controls.Add(Me.btn_Delete)
         Me.Controls.Add(Me.btn_Save)
-        Me.Controls.Add(Me.btn_New)
+        Me.Controls.Add(Me.btn_Clear)
         Me.Controls.Add(Me.txtUnitEDesc)
         Me.Controls.Add(Me.lbl_EnName)
         Me.Controls.Add(Me.txtUnitADesc)
         Me.Controls.Add(Me.lbl_ArName)
         Me.Controls.Add(Me.txtUnitNo)
-        Me.Controls.Add(Me.lbl_UnitNo)
+        Me.Controls.Add(Me.lbl_No)
         Me.Controls.Add(Me.gvUnits)
         Me.Name = "frm_Units"
         Me.ResumeLayout(False)
@@ -156,13 +156,13 @@ Partial Class frm_Units
     End Sub
 
     Friend WithEvents gvUnits As System.Windows.Forms.DataGridView
-    Friend WithEvents lbl_UnitNo As System.Windows.Forms.Label
+    Friend WithEvents lbl_No As System.Windows.Forms.Label
     Friend WithEvents txtUnitNo As System.Windows.Forms.TextBox
     Friend WithEvents lbl_ArName As System.Windows.Forms.Label
     Friend WithEvents txtUnitADesc As System.Windows.Forms.TextBox
     Friend WithEvents lbl_EnName As System.Windows.Forms.Label
     Friend WithEvents txtUnitEDesc As System.Windows.Forms.TextBox
-    Friend WithEvents btn_New As System.Windows.Forms.Button
+    Friend WithEvents btn_Clear As System.Windows.Forms.Button
     Friend WithEvents btn_Save As System.Windows.Forms.Button
     Friend WithEvents btn_Delete As System.Windows.Forms.Button
     Friend WithEvents btn_Close As System.Windows.Forms.Button

@@ -35,7 +35,7 @@ Public Class frm_Units
         txtUnitEDesc.Text = gvUnits.Rows(e.RowIndex).Cells(2).Value.ToString
     End Sub
 
-    Private Sub btn_New_Click(sender As Object, e As EventArgs) Handles btn_New.Click
+    Private Sub btn_Clear_Click(sender As Object, e As EventArgs) Handles btn_Clear.Click
         NewUnit()
     End Sub
 

@@ -23,7 +23,7 @@ Partial Class frm_ZipCode
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
         Me.gvZipCode = New System.Windows.Forms.DataGridView()
-        Me.lbl_ZipCode = New System.Windows.Forms.Label()
+        Me.lblZipCode = New System.Windows.Forms.Label()
         Me.txtZipCode = New System.Windows.Forms.TextBox()
         Me.btn_Save = New System.Windows.Forms.Button()
         Me.btn_Delete = New System.Windows.Forms.Button()
@@ -40,13 +40,13 @@ Partial Class frm_ZipCode
         Me.gvZipCode.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.gvZipCode.Name = "gvZipCode"
         '
-        'lbl_ZipCode
+        'lblZipCode
         '
-        Me.lbl_ZipCode.Font = New System.Drawing.Font("Tahoma", 10.0!)
-        Me.lbl_ZipCode.Location = New System.Drawing.Point(8, 268)
-        Me.lbl_ZipCode.Size = New System.Drawing.Size(80, 23)
-        Me.lbl_ZipCode.Text = "Zip code"
-        Me.lbl_ZipCode.Name = "lbl_ZipCode"
+        Me.lblZipCode.Font = New System.Drawing.Font("Tahoma", 10.0!)
+        Me.lblZipCode.Location = New System.Drawing.Point(8, 268)
+        Me.lblZipCode.Size = New System.Drawing.Size(80, 23)
+        Me.lblZipCode.Text = "Zip code"
+        Me.lblZipCode.Name = "lblZipCode"
         '
         'txtZipCode
         '
@@ -97,7 +97,7 @@ Partial Class frm_ZipCode
         Me.Controls.Add(Me.btn_Delete)
         Me.Controls.Add(Me.btn_Save)
         Me.Controls.Add(Me.txtZipCode)
-        Me.Controls.Add(Me.lbl_ZipCode)
+        Me.Controls.Add(Me.lblZipCode)
         Me.Controls.Add(Me.gvZipCode)
         Me.Name = "frm_ZipCode"
         Me.ResumeLayout(False)
@@ -106,7 +106,7 @@ Partial Class frm_ZipCode
     End Sub
 
     Friend WithEvents gvZipCode As System.Windows.Forms.DataGridView
-    Friend WithEvents lbl_ZipCode As System.Windows.Forms.Label
+    Friend WithEvents lblZipCode As System.Windows.Forms.Label
     Friend WithEvents txtZipCode As System.Windows.Forms.TextBox
     Friend WithEvents btn_Save As System.Windows.Forms.Button
     Friend WithEvents btn_Delete As System.Windows.Forms.Button
