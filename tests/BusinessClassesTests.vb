@@ -19,7 +19,8 @@ Public Class BusinessClassesTests
     <Fact>
     Public Sub LoginFindsTheUserOnlyWithItsPasswordAndReadsItsRights()
         Assert.Equal(0, User.GetUserInformations_ByIDAndPassword(1, "wrong", 1, 1).Tables(0).Rows.Count)
-        Assert.Equal("Admin", User.GetUserInformations_ByIDAndPassword(1, "123", 1, 1).Tables(0).Rows(0)("User_Full_Name"))
+        Dim password = db.Scalar("SELECT User_Pw FROM Users WHERE Users_ID = 1").ToString
+        Assert.Equal("Admin", User.GetUserInformations_ByIDAndPassword(1, password, 1, 1).Tables(0).Rows(0)("User_Full_Name"))
         Dim rights = User.GetUserPermissionInformations_ByID(1, 1, 1).Tables(0)
         Assert.True(CBool(rights.Rows(0)("AllowOpenCash")))
         Assert.Equal(0, User.GetUserPermissionInformations_ByID(99, 1, 1).Tables(0).Rows.Count)
