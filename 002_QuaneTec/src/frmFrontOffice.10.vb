@@ -190,7 +190,7 @@ Partial Public Class frmFrontOffice
                     Exit Sub
                 End If
                 UpdateLabelTheChange("ReturnProduct", "Successfully")
-                DataTableCleaning(dtsAllTable.Tables(0))
+                POSBuissnes.clsShared.DataTableCleaning(dtsAllTable.Tables(0))
                 If arrSetting(245) = 1 Then
                     TransferReturnInvoicesToTax(InvoiceNo)
                 End If

@@ -275,7 +275,7 @@ Partial Public Class frmFrontOffice
                         End If
                         ' Returning every line removes the visitor number of the original invoice.
                         If CB_SelectAll.Checked = True Then ReturnsProduct.DeletVisitorNo(InvoiceNo)
-                        DataTableCleaning(dsInformastionserial2.Tables(0))
+                        POSBuissnes.clsShared.DataTableCleaning(dsInformastionserial2.Tables(0))
 
                     Catch ex As Exception
                     End Try
@@ -332,7 +332,7 @@ Partial Public Class frmFrontOffice
             End Try
             ' Outside the Try, so the serial rows are cleared even when saving a serial move
             ' fails.
-            DataTableCleaning(dsInformastionserial2.Tables(0))
+            POSBuissnes.clsShared.DataTableCleaning(dsInformastionserial2.Tables(0))
             UpdateLabelTheChange("ReturnProduct", "Successfully")
             PrintReturnIncoice()
         Else

@@ -38,7 +38,7 @@ Partial Public Class frmFrontOffice
             End If
             ' If any serial call throws, the remaining rows, this cleanup and the scale reset are
             ' skipped, and nothing is reported.
-            DataTableCleaning(dsInformastionserial2.Tables(0))
+            POSBuissnes.clsShared.DataTableCleaning(dsInformastionserial2.Tables(0))
 
             TxtScale.Text = "0.00"
             TxtScale.ForeColor = Color.Black
@@ -258,7 +258,7 @@ Partial Public Class frmFrontOffice
                 Next
 
             End If
-            DataTableCleaning(dsInformastionserial2.Tables(0))
+            POSBuissnes.clsShared.DataTableCleaning(dsInformastionserial2.Tables(0))
 
         Catch ex As Exception
 

@@ -141,7 +141,7 @@ Partial Public Class frmFrontOffice
                             ' Everything from here to the end of this block clears per-order
                             ' state, so the next order starts without this table, customer card,
                             ' points, phone, address or car data.
-                            DataTableCleaning(dtsAllTable.Tables(0))
+                            POSBuissnes.clsShared.DataTableCleaning(dtsAllTable.Tables(0))
                             FillDataObjectHoldTable(frmHoldTable.nTableNumber)
                             oHold_Table.Update_Status_HoldTable(CompID, LocalBranchNo, BlackStart)
                             AutomaticPending(btn_Hold)

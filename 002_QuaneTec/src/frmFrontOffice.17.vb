@@ -54,7 +54,7 @@ Partial Public Class frmFrontOffice
                         If nR_ID <> -1 Then
                             ' Rows(0) expects the barcode to resolve to a product row, whose
                             ' P_Services rate becomes the line's service rate.
-                            dtsAllTable.Tables(0).Rows(i).Item("Services") = GetProductInformations_ByID(dtsAllTable.Tables(0).Rows(i).Item("Barcode"), CompID, LocalBranchNo).Tables(0).Rows(0).Item("P_Services")
+                            dtsAllTable.Tables(0).Rows(i).Item("Services") = POSBuissnes.Product.GetProductInformations_ByID(dtsAllTable.Tables(0).Rows(i).Item("Barcode"), CompID, LocalBranchNo).Tables(0).Rows(0).Item("P_Services")
                         Else
                             dtsAllTable.Tables(0).Rows(i).Item("Services") = 0
                         End If
@@ -116,7 +116,7 @@ Partial Public Class frmFrontOffice
 
                     For i As Integer = 0 To dtsAllTable.Tables(0).Rows.Count - 1
                         If nR_ID <> -1 Then
-                            dtsAllTable.Tables(0).Rows(i).Item("Services") = GetProductInformations_ByID(dtsAllTable.Tables(0).Rows(i).Item("Barcode"), CompID, LocalBranchNo).Tables(0).Rows(0).Item("P_Services")
+                            dtsAllTable.Tables(0).Rows(i).Item("Services") = POSBuissnes.Product.GetProductInformations_ByID(dtsAllTable.Tables(0).Rows(i).Item("Barcode"), CompID, LocalBranchNo).Tables(0).Rows(0).Item("P_Services")
                         Else
                             dtsAllTable.Tables(0).Rows(i).Item("Services") = 0
                         End If
@@ -147,7 +147,7 @@ Partial Public Class frmFrontOffice
         ' Customer ID 1 loads no address, phone, points card or price tier, and the boxes keep
         ' what they showed.
         If cmdCustumerName.SelectedValue <> 1 Then
-            Dim ds As DataSet = GetCustomerInformations_ByID(cmdCustumerName.SelectedValue, CompID, LocalBranchNo)
+            Dim ds As DataSet = POSBuissnes.Customer.GetCustomerInformations_ByID(cmdCustumerName.SelectedValue, CompID, LocalBranchNo)
 
             If ds.Tables(0).Rows.Count > 0 Then
                 txt_Addresess.Visible = True
@@ -233,7 +233,7 @@ Partial Public Class frmFrontOffice
     Private Sub frmFrontOffice_FormClosed(sender As Object, e As FormClosedEventArgs)
         Try
             ' Records the sign-out. A failure here is ignored so that the displays still close.
-            AddUserInOut(My.Settings.UserId, Now.Date, Now.Date, Date.Now, 2)
+            POSBuissnes.UserInOut.AddUserInOut(My.Settings.UserId, Now.Date, Now.Date, Date.Now, 2)
         Catch ex As Exception
         End Try
         Try
@@ -248,7 +248,7 @@ Partial Public Class frmFrontOffice
             End If
         Catch ex As Exception
             Debug.Print(ex.Message)
-            WriteError(ex.Message, LineNo, "form_closed", 0)
+            POSBuissnes.PrintCrystalReport.WriteError(ex.Message, LineNo, "form_closed", 0)
 
 
         End Try

@@ -122,8 +122,8 @@ Partial Public Class frmFrontOffice
 
                                 ' The order and tax tables are cleaned only after the report has
                                 ' consumed them.
-                                DataTableCleaning(dtsAllTable.Tables(0))
-                                DataTableCleaning(DtTax)
+                                POSBuissnes.clsShared.DataTableCleaning(dtsAllTable.Tables(0))
+                                POSBuissnes.clsShared.DataTableCleaning(DtTax)
 
                                 'remove payment by Ebt
                                 CustEBT = False
@@ -281,7 +281,7 @@ Partial Public Class frmFrontOffice
                                 CB_SelectAll.Visible = False
                                 btn_Alart.Visible = False
                                 SelectedRowIndex = 1
-                                DataTableCleaning(dsInformastionserial2.Tables(0))
+                                POSBuissnes.clsShared.DataTableCleaning(dsInformastionserial2.Tables(0))
                                 itemOfGroupPNL.BackgroundImage = Nothing
                                 If bSysIsAutoRepair = True Then
                                     tbLastOdometer.Text = 0
@@ -289,7 +289,7 @@ Partial Public Class frmFrontOffice
                                     tbTraveledDistance.Text = 0
                                     InvoiceHold = False
                                 End If
-                                DataTableCleaning(DtTax)
+                                POSBuissnes.clsShared.DataTableCleaning(DtTax)
                                 lbl_TaxTotal.ForeColor = Color.FromArgb(arrSetting(74).ToString)
                                 TaxTotalClick = False
                             End If
@@ -312,7 +312,7 @@ Partial Public Class frmFrontOffice
                                     TypePrice = 1
                                     cmdCustumerName.Enabled = True
 
-                                    DataTableCleaning(dtsAllTable.Tables(0))
+                                    POSBuissnes.clsShared.DataTableCleaning(dtsAllTable.Tables(0))
                                     'remove payment by Ebt
                                     CustEBT = False
                                     DiscounPerc = 0

@@ -174,7 +174,7 @@ Public Class frm_Login
                 If Not txtPassword.Text.Length <= 0 Then
                     dtUserInformation = New DataTable
                     If txtPassword.Text.Trim <> "1" Then
-                        EncPass = Encrypt(txtPassword.Text.ToString)
+                        EncPass = POSDataAccess.SharedModule.Encrypt(txtPassword.Text.ToString)
                     Else
                         EncPass = (txtPassword.Text.Trim.ToString)
                     End If
@@ -274,9 +274,9 @@ Public Class frm_Login
         Dim flag As Integer = 1
         For i = 0 To dtUser.Tables(0).Rows.Count - 1
             If dtUser.Tables(0).Rows(i)("User_Pw").ToString <> "1" And dtUser.Tables(0).Rows(i)("User_Pw").ToString <> " " And Not IsDBNull(dtUser.Tables(0).Rows(i)("User_Pw")) And dtUser.Tables(0).Rows(i)("User_Pw").ToString <> "" Then
-                decpwd = DecryptMod(dtUser.Tables(0).Rows(i)("User_Pw").ToString)
+                decpwd = SharedFunction.Decrypt(dtUser.Tables(0).Rows(i)("User_Pw").ToString)
                 If decpwd = "" Then
-                    flag = User.UpdateUserPwd(Encrypt(dtUser.Tables(0).Rows(i)("User_Pw")), dtUser.Tables(0).Rows(i)("Users_ID"), CompID, LocalBranchNo)
+                    flag = User.UpdateUserPwd(POSDataAccess.SharedModule.Encrypt(dtUser.Tables(0).Rows(i)("User_Pw")), dtUser.Tables(0).Rows(i)("Users_ID"), CompID, LocalBranchNo)
                 End If
             End If
         Next
@@ -593,7 +593,7 @@ Public Class frm_Login
             If Not txtPassword.Text.Length <= 0 Then
                 dtUserInformation = New DataTable
                 If txtPassword.Text.Trim <> "1" Then
-                    EncPass = Encrypt(txtPassword.Text.ToString)
+                    EncPass = POSDataAccess.SharedModule.Encrypt(txtPassword.Text.ToString)
                 Else
                     EncPass = (txtPassword.Text.Trim.ToString)
                 End If
@@ -1699,7 +1699,7 @@ Public Class frm_Login
             ss = PointOfSales.GetPublicIPAddress()
             If IPAdressBranch <> ss Then
                 Dim rs As Boolean = True
-                rs = Branchs.UpdateLocalBranchIP(Encrypt(ss), CompID, BranchNo)
+                rs = Branchs.UpdateLocalBranchIP(POSDataAccess.SharedModule.Encrypt(ss), CompID, BranchNo)
                 If rs = True And IsConnected = True Then
                     Dim rs1 As Boolean = Branchs.UpdateBranchsIP(IPAdressServer, DbNameServer, ss, CompID, BranchNo, PWDServer)
                     If rs1 = False Then

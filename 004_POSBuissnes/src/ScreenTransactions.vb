@@ -25,4 +25,10 @@ Public Class ScreenTransactions
     Public Shared Function DistinctionOrderUpLoadedToScreenInDatabase(ByVal Trans_id As Integer) As Boolean
         Return ScreenTransactionsDataAccess.DistinctionOrderUpLoadedToScreenInDatabase(Trans_id)
     End Function
+    Public Shared Function Update_ScreenTransaction(ByVal Id As Integer, ByVal OrderStatus As String, ByVal destinationUpdate As String) As Boolean
+        Return ScreenTransactionsDataAccess.Update_ScreenTransaction(Id, OrderStatus, destinationUpdate)
+    End Function
+    Public Shared Function Update_ScreenTransactionUpload(ByVal Id As Integer, ByVal Status As Boolean, ByVal destinationUpdate As String) As Boolean
+        Return ScreenTransactionsDataAccess.Update_ScreenTransactionUpload(Id, Status, destinationUpdate)
+    End Function
 End Class
