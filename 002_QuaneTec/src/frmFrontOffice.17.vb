@@ -16,7 +16,7 @@ Partial Public Class frmFrontOffice
     Private Sub cmdCustumerName_SelectedValueChanged(sender As Object, e As EventArgs)
         Dim Cust_ID As Integer
         Cust_ID = cmdCustumerName.SelectedValue
-        Dim DT As DataTable = CheckIfTaxFreeOrEBTTheCustomer(Cust_ID, CompID, LocalBranchNo)
+        Dim DT As DataTable = POSBuissnes.Customer.CheckIfTaxFreeOrEBTTheCustomer(Cust_ID, CompID, LocalBranchNo)
         ' With no row returned nothing is recalculated, and the tax-free and EBT flags keep the
         ' previous customer's values.
         If DT.Rows.Count > 0 Then

@@ -33,4 +33,38 @@ Partial Public Class frmFrontOffice
     Private Sub DealingWithScreenTransactions(ByVal OrderStatus As String, ByVal InvoiceNo As Integer, ByVal TableNo As Integer, ByVal Note As String)
         POSBuissnes.ScreenTransactions.Insert_ScreenTransaction(1, OrderStatus, Date.Now, InvoiceNo, TableNo, PointNumber, CompID, LocalBranchNo, If(Note, ""))
     End Sub
+
+    Private Sub ShowMessage(ByVal MsgText As String)
+        Dim frm As New frm_Msg(SharedFunction.ChangeMessages(MsgText), False, 0)
+        frm.ShowDialog()
+    End Sub
+
+    ''' <summary>
+    ''' Sends a new sale to the tax service.
+    ''' </summary>
+    Private Sub TransferInvoicesToTax(ByVal InvoiceNo As Integer)
+        Try
+            oShared.TransferInvoicesToTax(POSBuissnes.A_SharedClass.enInvoiceTypeTransfer.InvoiceNew, InvoiceNo)
+        Catch ex As Exception
+            Debug.Print(ex.Message)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Sends a return made against invoice InvoiceNo to the tax service.
+    ''' </summary>
+    Private Sub TransferReturnInvoicesToTax(ByVal InvoiceNo As Integer)
+        Try
+            oShared.TransferInvoicesToTax(POSBuissnes.A_SharedClass.enInvoiceTypeTransfer.InvoiceRetrun, InvoiceNo)
+        Catch ex As Exception
+            Debug.Print(ex.Message)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Prints the card-payment slip of the sale with the program's card settings.
+    ''' </summary>
+    Private Sub PrintIntegrationReport(ByVal InvNo As Integer)
+        POSBuissnes.PrintCrystalReport.PrintIntegrationReport(InvNo, CardSetting, PrintReportIntegration)
+    End Sub
 End Class
