@@ -1,0 +1,26 @@
+Partial Public Class MainForm
+    ''' <summary>
+    ''' True when a child window named FormName is already open; it is then brought to the front
+    ''' (restored first when minimized), so the menu does not open a second copy.
+    ''' </summary>
+    Private Function IsLoaded(ByVal FormName As String) As Boolean
+        For Each frm As Form In Me.MdiChildren
+            If frm.Name = FormName Then
+                If frm.WindowState = FormWindowState.Minimized Then frm.WindowState = FormWindowState.Normal
+                frm.Activate()
+                Return True
+            End If
+        Next
+        Return False
+    End Function
+
+    ''' <summary>
+    ''' Hides the main buttons while a child window is open; gModule.VisibleBtn shows them again
+    ''' when the children close.
+    ''' </summary>
+    Private Sub UnVisibleBtn()
+        For Each btn As Control In {btn_PurchaseReportMaker, btn_Pucchase, btn_Products, btn_SalesReport, btn_UserInformation, btn_SettingPrograme, btn_Tranning, btnInvoice, Btn_Accounting, btn_KeyBoard, FlowLayoutPanel1}
+            btn.Visible = False
+        Next
+    End Sub
+End Class
