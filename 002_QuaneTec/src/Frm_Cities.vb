@@ -178,7 +178,7 @@ Public Class Frm_Cities
 
         Dim Result As MsgBoxResult
 
-        Result = MessageBox.Show(ChangeMessages("UpdateChangedInformation"), ChangeMessages("EditInformation"), MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, vbRightAlign)
+        Result = MessageBox.Show(ChangeMessages("UpdateChangedInformation"), ChangeMessages("EditInformation"), MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
 
         ' DialogResult.Yes and MsgBoxResult.Yes share the value 6, so this comparison holds.
         If Result = MsgBoxResult.Yes Then
@@ -224,7 +224,7 @@ Public Class Frm_Cities
     Private Sub btnDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_StripDelete.Click
         Dim Result As MsgBoxResult
 
-        Result = MessageBox.Show(ChangeMessages("AreyousureyouwanttoDelete"), ChangeMessages("Delete"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, vbRightAlign)
+        Result = MessageBox.Show(ChangeMessages("AreyousureyouwanttoDelete"), ChangeMessages("Delete"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
 
         If Result = MsgBoxResult.Yes Then
 
