@@ -169,9 +169,9 @@ CREATE TABLE [dbo].[AccountDetail] (
 GO
 CREATE TABLE [dbo].[AccountIntegration] (
     [BoxAccount] nvarchar(450) NULL,
-    [BranchID] int NULL DEFAULT 0,
-    [CompanyID] int NULL DEFAULT 0,
-    [CompID] int NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 1,
+    [CompanyID] int NULL DEFAULT 1,
+    [CompID] int NULL DEFAULT 1,
     [PurchasesAccount] nvarchar(450) NULL,
     [ReturnPurchasesAccount] nvarchar(450) NULL,
     [ReturnSalesAccount] nvarchar(450) NULL,
@@ -181,7 +181,7 @@ CREATE TABLE [dbo].[AccountIntegration] (
 GO
 CREATE TABLE [dbo].[ActionAccount] (
     [BranchID] int NULL DEFAULT 0,
-    [CompanyID] int NULL DEFAULT 0,
+    [CompanyID] int NULL DEFAULT 1,
     [CompID] int NULL DEFAULT 0,
     [Total] float NULL DEFAULT 0,
     [Vo_Date] datetime NULL,
@@ -218,8 +218,8 @@ CREATE TABLE [dbo].[Additional_Barcode] (
 GO
 CREATE TABLE [dbo].[AlternativeBarcode] (
     [AlternativeBarcode] nvarchar(255) NULL,
-    [BranchID] int NULL DEFAULT 0,
-    [CompID] int NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 1,
+    [CompID] int NULL DEFAULT 1,
     [ItemBarcode] nvarchar(255) NULL
 );
 GO
@@ -410,8 +410,8 @@ CREATE TABLE [dbo].[Company_Informations] (
     [Start_WorkDate] datetime NULL,
     [Tax_Date] datetime NULL,
     [Tax_Number] nvarchar(255) NULL,
-    [CompID] int NULL DEFAULT 0,
-    [BranchID] int NULL DEFAULT 0
+    [CompID] int NULL DEFAULT 1,
+    [BranchID] int NULL DEFAULT 1
 );
 GO
 CREATE TABLE [dbo].[CompanyAcc] (
@@ -639,10 +639,12 @@ CREATE TABLE [dbo].[CustTree_Settinge] (
 );
 GO
 CREATE TABLE [dbo].[D_Table] (
-    [Hold_Number] int NULL DEFAULT 0,
     [Hold_Status] int NULL DEFAULT 0,
+    [Hold_Number] int NULL DEFAULT 0,
+    [SortedNo] int NULL DEFAULT 0,
     [IsOrder] int NULL DEFAULT 0,
-    [SortedNo] int NULL DEFAULT 0
+    [BranchID] int NULL DEFAULT 1,
+    [CompID] int NULL DEFAULT 1
 );
 GO
 CREATE TABLE [dbo].[DailyWork] (
@@ -663,9 +665,9 @@ CREATE TABLE [dbo].[DispatchAvailable] (
 );
 GO
 CREATE TABLE [dbo].[DriverDispatch] (
-    [BranchID] int NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 1,
     [Cashier_No] int NULL DEFAULT 0,
-    [CompID] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 1,
     [CustID] int NULL DEFAULT 0,
     [CustName] nvarchar(255) NULL,
     [D_Address] nvarchar(255) NULL,
@@ -746,10 +748,10 @@ CREATE TABLE [dbo].[FTP] (
 );
 GO
 CREATE TABLE [dbo].[Gift_Voucher] (
-    [BranchID] int NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 1,
     [Cashier_Name] nvarchar(255) NULL,
     [cheque_No] nvarchar(255) NULL,
-    [CompID] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 1,
     [Create_Date] datetime NULL,
     [CurrentValue] float NULL DEFAULT 0,
     [Customer_No] int NULL DEFAULT 0,
@@ -837,8 +839,8 @@ CREATE TABLE [dbo].[MaintenceCost] (
 GO
 CREATE TABLE [dbo].[MasterInvoice] (
     [Branch_No] int NULL DEFAULT 0,
-    [BranchID] int NULL DEFAULT 0,
-    [BranchNo] int NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 1,
+    [BranchNo] int NULL DEFAULT 1,
     [BrnchID] int NULL DEFAULT 0,
     [Bypass] bit NULL DEFAULT 0,
     [Capten_No] int NULL DEFAULT 0,
@@ -864,12 +866,12 @@ CREATE TABLE [dbo].[MasterInvoice] (
     [Print_copy] int NULL DEFAULT 0,
     [QR_Code] varbinary(max) NULL,
     [ReservationTable_ID] nvarchar(50) NULL,
-    [ReturnToOrderScreen1] bit NULL DEFAULT 0,
-    [ReturnToOrderScreen2] bit NULL DEFAULT 0,
-    [ReturnToOrderScreen3] bit NULL DEFAULT 0,
-    [ReturnToOrderScreen4] bit NULL DEFAULT 0,
-    [ReturnToOrderScreen5] bit NULL DEFAULT 0,
-    [ReturnToOrderScreen6] bit NULL DEFAULT 0,
+    [ReturnToOrderScreen1] bit NULL DEFAULT 1,
+    [ReturnToOrderScreen2] bit NULL DEFAULT 1,
+    [ReturnToOrderScreen3] bit NULL DEFAULT 1,
+    [ReturnToOrderScreen4] bit NULL DEFAULT 1,
+    [ReturnToOrderScreen5] bit NULL DEFAULT 1,
+    [ReturnToOrderScreen6] bit NULL DEFAULT 1,
     [Sell_Date] date NULL,
     [Sell_Time] datetime NULL,
     [Store_No] int NULL DEFAULT 0,
@@ -1020,14 +1022,17 @@ CREATE TABLE [dbo].[MasterWS_Type] (
 );
 GO
 CREATE TABLE [dbo].[MixPayment] (
-    [Branch_No] int NULL DEFAULT 0,
+    [Branch_No] int NULL DEFAULT 1,
     [BranchID] int NULL DEFAULT 0,
     [CompID] int NULL DEFAULT 0,
     [Inv_No] int NULL DEFAULT 0,
     [PayID] int NULL DEFAULT 0,
     [Payment_Type] int NULL DEFAULT 0,
     [Payment_Value] float NULL DEFAULT 0,
-    [Point_No] int NULL DEFAULT 0
+    [Point_No] int NULL DEFAULT 0,
+    [AmericanExpress_value] float NULL DEFAULT 0,
+    [DiscoverdCard] float NULL DEFAULT 0,
+    [FoodStamp] float NULL DEFAULT 0
 );
 GO
 CREATE TABLE [dbo].[MixPayments] (
@@ -1203,11 +1208,11 @@ GO
 CREATE TABLE [dbo].[Points_Informations] (
     [AnyDesk_Address] nvarchar(255) NULL,
     [branch_id] nvarchar(255) NULL,
-    [BranchID] int NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 1,
     [BranchNo] int NULL DEFAULT 0,
     [CallCenter] nvarchar(255) NULL,
     [ClientId] nvarchar(255) NULL,
-    [Company_ID] int NULL DEFAULT 0,
+    [Company_ID] int NULL DEFAULT 1,
     [CompID] int NULL DEFAULT 0,
     [ComputerName] nvarchar(255) NULL,
     [DataBaseName] nvarchar(255) NULL,
@@ -1227,12 +1232,12 @@ CREATE TABLE [dbo].[Points_Informations] (
 GO
 CREATE TABLE [dbo].[PreMasterInvoice] (
     [Branch_No] int NULL DEFAULT 0,
-    [BranchID] int NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 1,
     [Capten_No] int NULL DEFAULT 0,
     [Cashier_No] int NULL DEFAULT 0,
     [Cheque_No] nvarchar(255) NULL,
     [Company_No] int NULL DEFAULT 0,
-    [CompID] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 1,
     [Customer_No] int NULL DEFAULT 0,
     [Delivery_Man_No] int NULL DEFAULT 0,
     [Delivery_Status_No] int NULL DEFAULT 0,
@@ -1363,8 +1368,8 @@ CREATE TABLE [dbo].[ReceiptsCash] (
 );
 GO
 CREATE TABLE [dbo].[RentalCustomer] (
-    [BranchID] int NULL DEFAULT 0,
-    [CompID] int NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 1,
+    [CompID] int NULL DEFAULT 1,
     [ID] int NULL DEFAULT 0,
     [No] int NULL DEFAULT 0,
     [P_Date] datetime NULL,
@@ -1407,7 +1412,7 @@ CREATE TABLE [dbo].[Screens] (
     [MovePrev] nvarchar(255) NULL,
     [Point] int NULL DEFAULT 0,
     [Position5] nvarchar(255) NULL,
-    [ScreenActive] nvarchar(255) NULL,
+    [ScreenActive] bit NULL DEFAULT 0,
     [ScreenDesc] nvarchar(255) NULL,
     [ScreenForm] nvarchar(255) NULL,
     [ScreenNo] int NULL DEFAULT 0,
@@ -1440,7 +1445,7 @@ CREATE TABLE [dbo].[SecMasterPurchase] (
     [Change_Value] float NULL DEFAULT 0,
     [Cheque_No] nvarchar(255) NULL,
     [Company_No] int NULL DEFAULT 0,
-    [CompID] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 1,
     [Gift_Card_No] nvarchar(255) NULL,
     [InvoiceWithTax] bit NULL DEFAULT 0,
     [Note] nvarchar(255) NULL,
@@ -1529,8 +1534,8 @@ CREATE TABLE [dbo].[SettingsProgram] (
     [Description] nvarchar(255) NULL,
     [Status] nvarchar(255) NULL,
     [Password] nvarchar(255) NULL,
-    [CompID] int NULL DEFAULT 0,
-    [BranchID] int NULL DEFAULT 0
+    [CompID] int NULL DEFAULT 1,
+    [BranchID] int NULL DEFAULT 1
 );
 GO
 CREATE TABLE [dbo].[SetUpScreenDetails] (
@@ -1750,8 +1755,8 @@ CREATE TABLE [dbo].[SlaveTable] (
 );
 GO
 CREATE TABLE [dbo].[SlaveWastedAndSample] (
-    [BranchID] int NULL DEFAULT 0,
-    [CompID] int NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 1,
+    [CompID] int NULL DEFAULT 1,
     [Discount_Per] float NULL DEFAULT 0,
     [IndexRow] int NULL DEFAULT 0,
     [Item_Barcode] nvarchar(50) NULL,
@@ -2094,10 +2099,10 @@ CREATE TABLE [dbo].[TempSlaveTable] (
     [Ptoducts_Desc] nvarchar(255) NULL,
     [Qty] float NULL DEFAULT 0,
     [QtyInHold] int NULL DEFAULT 0,
-    [ReturnToOrderScreen1] bit NULL DEFAULT 0,
-    [ReturnToOrderScreen4] bit NULL DEFAULT 0,
-    [ReturnToOrderScreen5] bit NULL DEFAULT 0,
-    [ReturnToOrderScreen6] bit NULL DEFAULT 0,
+    [ReturnToOrderScreen1] bit NULL DEFAULT 1,
+    [ReturnToOrderScreen4] bit NULL DEFAULT 1,
+    [ReturnToOrderScreen5] bit NULL DEFAULT 1,
+    [ReturnToOrderScreen6] bit NULL DEFAULT 1,
     [Sell_Price] float NULL DEFAULT 0,
     [Sell_Time] datetime NULL,
     [serial] nvarchar(255) NULL,
@@ -2246,8 +2251,8 @@ CREATE TABLE [dbo].[Users] (
 GO
 CREATE TABLE [dbo].[VisitDay] (
     [AllDays] nvarchar(255) NULL,
-    [BranchID] int NULL DEFAULT 0,
-    [CompID] int NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 1,
+    [CompID] int NULL DEFAULT 1,
     [Friday] nvarchar(255) NULL,
     [Monday] nvarchar(255) NULL,
     [Saturday] nvarchar(255) NULL,
@@ -2662,8 +2667,9 @@ GO
 
 -- Rows a new database needs. Company 1, branch 1, point 1 are what the login screen falls back
 -- to (frm_Login: CompID 1 when Company_Informations is empty); the Branchs row itself is written
--- by SP_InsertData from the wizard's values. AuthorityToUseTheProgram stays empty, as in a
--- fresh install.
+-- by SP_InsertData from the wizard's values. The first user's password is 1, the one password
+-- frm_Login compares without encrypting it. AuthorityToUseTheProgram stays empty, as in a fresh
+-- install.
 DECLARE @i int;
 SET @i = 1;
 WHILE @i <= 264
@@ -2682,7 +2688,7 @@ INSERT INTO PaymentsTypes (Pymnt_Type_ID, ADesc, EDesc) VALUES
 INSERT INTO OrderType (No, ADesc, EDesc) VALUES (1, N'سفري', N'Takeaway'), (2, N'طلب من السيارة', N'Drive Thru'), (3, N'توصيل', N'Delivery'), (4, N'طلب إلكتروني', N'API');
 INSERT INTO UserGroups (UserGroup_ID, UserGroup_ADesc, UserGroup_EDesc, CompID, BranchID) VALUES (1, N'مدير', N'Admin', 1, 1), (2, N'كاشير', N'Cashier', 1, 1);
 INSERT INTO Users (Users_ID, User_Login_Name, User_Full_Name, User_Pw, User_Group_No, User_Status, Language_ID, CompID, BranchID)
-VALUES (1, N'admin', N'Admin', N'123', 1, 1, 1, 1, 1);
+VALUES (1, N'admin', N'Admin', N'1', 1, 1, 1, 1, 1);
 INSERT INTO UserPremissions (User_ID, CompID, BranchID, AllowOpenCash, AllowStaffOperation, AllowSampleOperation, AllowReturnProductOperation,
     AllowWastedOperation, AllowDiscounOperation, AllowPrintInvoice, AllowPremissionsEdit, AllowPremissionDelete, AllowPremissionAdd,
     AllowReceiptVouchaers, AllowAddNewItem, AllowPrintProforma, AllowChangePrice, AllowEDitPriceCustomer, AllowChangeSalePrice, ChangeTotal,
@@ -2700,6 +2706,12 @@ INSERT INTO Language (ID, InterfaceLanguage, CompID, BranchID) VALUES (1, 1, 1, 
 INSERT INTO PriceType (Price_ID, PriceDecAr, PriceDecEn) VALUES (1, N'سعر 1', N'Price 1'), (2, N'سعر 2', N'Price 2'), (3, N'سعر 3', N'Price 3');
 INSERT INTO PurchaseType (TypeID, PurchaseDescAr, PurchaseDescEn) VALUES (1, N'نقدي', N'Cash'), (2, N'آجل', N'Credit');
 INSERT INTO TransType (Trans_ID, Trans_ADesc, Trans_EDesc) VALUES (1, N'شراء', N'Purchase'), (2, N'مرتجع شراء', N'Purchase return');
+-- The order screens are only read and updated (ScreensSettingsDA, frm_OrderSecreen*): one row per
+-- screen form, switched off until frm_ScreensSettings turns it on for a point.
+INSERT INTO Screens (ScreenNo, ScreenDesc, ScreenForm, ScreenActive, ScreenX, ScreenY, DisplayOrderNo) VALUES
+ (1, N'Screen 1', N'frm_OrderSecreen1X', 0, N'0', N'0', 0), (2, N'Screen 2', N'frm_OrderSecreen2', 0, N'0', N'0', 0),
+ (3, N'Screen 3', N'frm_OrderSecreen3', 0, N'0', N'0', 0), (4, N'Screen 4', N'frm_OrderSecreen4X', 0, N'0', N'0', 0),
+ (5, N'Screen 5', N'frm_OrderSecreen5X', 0, N'0', N'0', 0), (6, N'Screen 6', N'frm_OrderSecreen6X', 0, N'0', N'0', 0);
 INSERT INTO MasterWS_Type (MasterWS_ID, Desc_Arabic, Desc_English) VALUES (1, N'تالف', N'Wasted'), (2, N'عينة', N'Sample');
 GO
 
@@ -5380,6 +5392,7 @@ BEGIN
     EXEC (@Sql);
 END
 GO
+
 -- Tables and columns that 006's Hold_Table_DataAcces, SecurityData, CustomerData.2 and
 -- ProductData.11 read and write (held orders, purchase holds, table settings, licence history,
 -- customer tree, excluded items).
