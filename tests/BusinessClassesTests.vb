@@ -19,7 +19,8 @@ Public Class BusinessClassesTests
     <Fact>
     Public Sub LoginFindsTheUserOnlyWithItsPasswordAndReadsItsRights()
         Assert.Equal(0, User.GetUserInformations_ByIDAndPassword(1, "wrong", 1, 1).Tables(0).Rows.Count)
-        Assert.Equal("Admin", User.GetUserInformations_ByIDAndPassword(1, "123", 1, 1).Tables(0).Rows(0)("User_Full_Name"))
+        Dim password = db.Scalar("SELECT User_Pw FROM Users WHERE Users_ID = 1").ToString
+        Assert.Equal("Admin", User.GetUserInformations_ByIDAndPassword(1, password, 1, 1).Tables(0).Rows(0)("User_Full_Name"))
         Dim rights = User.GetUserPermissionInformations_ByID(1, 1, 1).Tables(0)
         Assert.True(CBool(rights.Rows(0)("AllowOpenCash")))
         Assert.Equal(0, User.GetUserPermissionInformations_ByID(99, 1, 1).Tables(0).Rows.Count)
@@ -88,5 +89,14 @@ Public Class BusinessClassesTests
         Assert.Equal("SN-5001", Serial.EditSerial(900).Tables(0).Rows(0)("SerialNumberID").ToString.Trim)
         Assert.Equal(0, Serial.DeleteSerialMove(900))
         Assert.Equal(0, Serial.EditSerial(900).Tables(0).Rows.Count)
+    End Sub
+    <Fact>
+    Public Sub ClosingTotalsCountOnlyTheInvoicesOfThePeriodAndPoint()
+        For Each inv In {(701, New Date(2024, 6, 1, 9, 0, 0), 1, 5, 3), (702, New Date(2024, 6, 1, 18, 0, 0), 2, 7, 2), (703, New Date(2024, 6, 3, 9, 0, 0), 1, 11, 4)}
+            db.Scalar($"INSERT INTO MasterInvoice (Invoice_No, point_No, Branch_No, Company_No, Sell_Date, Sell_Time, Customer_No, payment_type_No, Paid_Value, PointValue, VisitorNo) VALUES ({inv.Item1}, {inv.Item3}, 1, 1, '{inv.Item2:yyyy-MM-dd}', '{inv.Item2:yyyy-MM-dd HH:mm:ss}', 1, 1, 10, {inv.Item4}, {inv.Item5})")
+        Next
+        Dim day = New Date(2024, 6, 1).ToShortDateString
+        Assert.Equal(12, CInt(SalesReportMaker.dtAllPointValueData(day, day, ":", ":", -1, -1, -1, -1, -1, "Select All", 0, 0, -1, -1, "", False, 1).Rows(0)("PointValue")))
+        Assert.Equal(3, CInt(SalesReportMaker.GetAllVisitors(day, day, "00:00", "12:00", -1, -1, -1, -1, -1, "Select All", 0, 0, 1, -1, 0).Rows(0)("Vositors")))
     End Sub
 End Class
