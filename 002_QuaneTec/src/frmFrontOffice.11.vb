@@ -40,7 +40,7 @@ Partial Public Class frmFrontOffice
         Dim ReturnResult As Boolean = False
         Dim Max_InvoiceReturn As Integer = POSBuissnes.ReturnsProduct.Get_MaxInvoiceNoReturnFromMasterInvoiceReturn
         Try
-            ReturnResult = oShared.TransferInvoicesToTax(POSBuissnes.A_SharedClass.enInvoiceTypeTransfer.ReturnInvoices, Max_InvoiceReturn)
+            ReturnResult = oShared.TransferInvoicesToTax(POSBuissnes.A_SharedClass.enInvoiceTypeTransfer.InvoiceRetrunWithoutInvoiceReference, Max_InvoiceReturn)
         Catch ex As Exception
             Debug.Print(ex.Message)
         End Try
@@ -221,7 +221,7 @@ Partial Public Class frmFrontOffice
     End Sub
     Private Sub PrintReturnIncoice()
         ' Prints only when setting 202 is on and an invoice number exists.
-        If arrSetting(202) = True And InvoiceNo <> "" Then PrintTheLastRetInvoice()
+        If arrSetting(202) = True And InvoiceNo <> "" Then PrintCrystalReport.PrintTheLastReturnInvoiceBySetting()
     End Sub
     ''' <summary>
     ''' Return against an existing invoice. With ReturnInvoiceByCasheir the return is booked to the
@@ -275,7 +275,7 @@ Partial Public Class frmFrontOffice
                         End If
                         ' Returning every line removes the visitor number of the original invoice.
                         If CB_SelectAll.Checked = True Then ReturnsProduct.DeletVisitorNo(InvoiceNo)
-                        DataTableCleaning(dsInformastionserial2.Tables(0))
+                        POSBuissnes.clsShared.DataTableCleaning(dsInformastionserial2.Tables(0))
 
                     Catch ex As Exception
                     End Try
@@ -283,7 +283,7 @@ Partial Public Class frmFrontOffice
                     UpdateLabelTheChange("ReturnProduct", "Successfully")
                     If InvoiceNo <> "" Then
                         If (arrSetting(202) = True) Then
-                            PrintTheLastRetInvoice()
+                            PrintCrystalReport.PrintTheLastReturnInvoiceBySetting()
                         End If
                     End If
                 Else
@@ -332,7 +332,7 @@ Partial Public Class frmFrontOffice
             End Try
             ' Outside the Try, so the serial rows are cleared even when saving a serial move
             ' fails.
-            DataTableCleaning(dsInformastionserial2.Tables(0))
+            POSBuissnes.clsShared.DataTableCleaning(dsInformastionserial2.Tables(0))
             UpdateLabelTheChange("ReturnProduct", "Successfully")
             PrintReturnIncoice()
         Else

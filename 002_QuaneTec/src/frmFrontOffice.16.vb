@@ -96,7 +96,7 @@ Partial Public Class frmFrontOffice
                             ' pushed to the screen as in progress.
                             If arrSetting(163) = 1 Then
                                 EnterNoteDriveThru(frmHoldTable.nTableNumber)
-                                DealingWithScreenTransactions(POSBuissnes.A_SharedClass.enOrderStatus.Progress.ToString.ToString, 0, frmHoldTable.nTableNumber, frm_HoldTablesInsert.Note)
+                                DealingWithScreenTransactions(POSBuissnes.A_SharedClass.enOrderStatus.InProcess.ToString, 0, frmHoldTable.nTableNumber, frm_HoldTablesInsert.Note)
                             End If
 
                             ' Tickets print only when hold printing is on and the numbering method
@@ -141,7 +141,7 @@ Partial Public Class frmFrontOffice
                             ' Everything from here to the end of this block clears per-order
                             ' state, so the next order starts without this table, customer card,
                             ' points, phone, address or car data.
-                            DataTableCleaning(dtsAllTable.Tables(0))
+                            POSBuissnes.clsShared.DataTableCleaning(dtsAllTable.Tables(0))
                             FillDataObjectHoldTable(frmHoldTable.nTableNumber)
                             oHold_Table.Update_Status_HoldTable(CompID, LocalBranchNo, BlackStart)
                             AutomaticPending(btn_Hold)

@@ -288,7 +288,7 @@ Partial Public Class frmFrontOffice
                                 lbl_LastInvoiceValue.Visible = False
                                 lbl_Change.Visible = True
                                 lbl_ChangeValue.Visible = True
-                                If InvoiceNo <> "" Then PrintTheLastRetInvoice()
+                                If InvoiceNo <> "" Then PrintCrystalReport.PrintTheLastReturnInvoiceBySetting()
                                 InvoiceNo = ""
                             Else
                                 lbl_ChangeValue.Text = SharedFunction.ChangeMessages("Failure")
@@ -459,7 +459,7 @@ Partial Public Class frmFrontOffice
 
                                                 End If
                                                 Try
-                                                    Dim frmInv As New ReportViewForm
+                                                    Dim frmInv As New frmCrystal_ReportsViewer
                                                     If PrintShortFirstReportInCloseCash Then
                                                         ' The save above used GetMaxRecepitCash as the new
                                                         ' record number, and this reads GetMaxRecepitCash

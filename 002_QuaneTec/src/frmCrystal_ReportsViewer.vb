@@ -1,5 +1,9 @@
-Public Class ReportViewForm
+Public Class frmCrystal_ReportsViewer
     Private _directPrintZreport As DataTable
+    ''' <summary>
+    ''' The report that the callers build with PrintCrystalReport; Load shows it in the viewer.
+    ''' </summary>
+    Public r As CrystalDecisions.CrystalReports.Engine.ReportDocument
 
     ''' <summary>
     ''' Assigning a DataTable binds the report to the viewer for on-screen preview; nothing is
@@ -144,7 +148,7 @@ Public Class ReportViewForm
     End Property
 
     Private Sub ReportViewForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-
+        If r IsNot Nothing Then CrystalReportViewer.ReportSource = r
 
     End Sub
 
