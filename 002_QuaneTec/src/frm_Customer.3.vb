@@ -311,4 +311,93 @@ Partial Public Class frm_Customer
         btn_StripSave.Enabled = True
 
     End Sub
+
+    Public Function GetRandomNumber(ByVal Low As Object, ByVal High As Object) As Integer
+        If objRandom Is Nothing Then objRandom = New Random()
+        Return objRandom.Next(CInt(Low), CInt(High) + 1)
+    End Function
+
+    ''' <summary>
+    ''' Shows the point balance of the card in the card box.
+    ''' </summary>
+    Private Sub GetCustomerPoint()
+        lblPointValue.Text = PrintCrystalReport.GetCustomerPoint(tbPointCardAsVisaNumber.Text, Val(txtCustNo.Text), CompID, cmbBranches.SelectedValue)
+    End Sub
+
+    ''' <summary>
+    ''' The delivery value of the selected region goes into txt_D_No (0 when the region has none).
+    ''' </summary>
+    Private Sub GetDValue()
+        If Cmd_Region.SelectedValue Is Nothing OrElse Not IsNumeric(Cmd_Region.SelectedValue) Then Exit Sub
+        Dim dt As DataTable = Customer.SelectDValue(Cmd_Region.SelectedValue, CompID, cmbBranches.SelectedValue)
+        txt_D_No.Text = If(dt.Rows.Count > 0 AndAlso Not IsDBNull(dt.Rows(0)(0)), dt.Rows(0)(0).ToString, "0")
+    End Sub
+
+    ''' <summary>
+    ''' Fills the empty name, e-mail and address boxes from the web API's customer with this phone.
+    ''' </summary>
+    Private Sub GetCustomerAPi()
+        If txtCustPhone.Text = "" Then Exit Sub
+        Try
+            Dim dt As DataTable = New APIProject.ClsCustomer().GetCustomer(APIKey, "-1")
+            For Each row As DataRow In dt.Rows
+                If row("phone_no").ToString = txtCustPhone.Text Then
+                    If txtCustName.Text = "" Then txtCustName.Text = (row("first_name").ToString & " " & row("last_name").ToString).Trim
+                    If txtCustEMail.Text = "" Then txtCustEMail.Text = row("email").ToString
+                    If txtCustAddress.Text = "" Then txtCustAddress.Text = row("address").ToString
+                    Exit For
+                End If
+            Next
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Adds the new customer to the web API's customers.
+    ''' </summary>
+    Private Sub SaveApi()
+        Try
+            Call New APIProject.ClsCustomer().POSTCustomer("https://api.yelo.red/open/customer/add", APIKey, txtCustName.Text, "", txtCustEMail.Text, txtCustPhone.Text, "")
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Reads the address and database of the call-center branch into _IPAdress and _DbName.
+    ''' </summary>
+    Private Sub GetIp_LinkedServer()
+        Dim dt As DataTable = Branchs.Get_IPAdressDbNameBranch(cmbBranchCallCenter.SelectedValue, CompID)
+        If dt.Rows.Count <> 0 AndAlso dt.Rows(0).Item("IPAdress").ToString <> "" AndAlso dt.Rows(0).Item("DBName").ToString <> "" Then
+            _IPAdress = SharedFunction.Decrypt(dt.Rows(0).Item("IPAdress"))
+            _DbName = SharedFunction.Decrypt(dt.Rows(0).Item("DBName"))
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' True when the input fails: the name and the phone must be filled.
+    ''' </summary>
+    Private Function Validation() As Boolean
+        If CheckEmptyText(txtCustName) = True Then
+            Return True
+        ElseIf CheckEmptyText(txtCustPhone) = True Then
+            Return True
+        End If
+        Return False
+    End Function
+
+    Private Sub ClearComponetns()
+        ClearTextBoxes(Me)
+        txt_D_No.Text = 0
+        CB_NeedStamp.Checked = False
+    End Sub
+
+    Private Sub ClearTextBoxes(ByVal parent As Control)
+        For Each c As Control In parent.Controls
+            If TypeOf c Is TextBox Then
+                c.Text = ""
+            Else
+                ClearTextBoxes(c)
+            End If
+        Next
+    End Sub
 End Class

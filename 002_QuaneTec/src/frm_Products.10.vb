@@ -574,4 +574,51 @@ Partial Public Class frm_Products
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The last barcode typed, as copied into BarcodeTest.
+    ''' </summary>
+    Private BarcodeSerch As String = ""
+
+    ''' <summary>
+    ''' Reloads the selected store's quantity for the current barcode.
+    ''' </summary>
+    Private Sub RefershMultiStore()
+        CmbStoreQty_SelectedIndexChanged(CmbStoreQty, EventArgs.Empty)
+    End Sub
+
+    ''' <summary>
+    ''' False (after the message) when the cost or the current quantity is not a number.
+    ''' </summary>
+    Private Function checkValid() As Boolean
+        For Each txt As TextBox In {txtCost, txtP_CurrentQty}
+            If txt.Text.Trim <> "" AndAlso Not IsNumeric(txt.Text) Then
+                Dim fmsg As New frm_Msg(ChangeMessages("PleaseEnterNumbersOnly"), False, 0)
+                fmsg.ShowDialog()
+                txt.Focus()
+                txt.SelectAll()
+                Return False
+            End If
+        Next
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Saves the image picked for the item or the display screen, then clears the pending capture.
+    ''' </summary>
+    Private Sub SaveImageFile()
+        If Filepath <> "" Then SavingImage(Filepath, imgType)
+        CaptureType = 0
+    End Sub
+
+    ''' <summary>
+    ''' The barcode with the characters that a file name cannot hold removed.
+    ''' </summary>
+    Private Function filterBarcode(ByVal txt As TextBox) As String
+        Dim name As String = txt.Text.Trim
+        For Each c As Char In System.IO.Path.GetInvalidFileNameChars()
+            name = name.Replace(c, "")
+        Next
+        Return name
+    End Function
+
 End Class

@@ -369,4 +369,55 @@ Partial Public Class frm_ProgramSettings
             cb_Customized.Visible = False
         End If
     End Sub
+
+    ''' <summary>
+    ''' Shows each sale-screen image of the Images folder in the picture box beside its button.
+    ''' </summary>
+    Private Sub FillAllImage()
+        Dim images As New Dictionary(Of Button, String) From {
+            {btnOpenImage, "Logo.png"}, {btnBottomLogo, "BottomLogoOfPage.png"}, {btnFlavors, "Flavors.png"},
+            {btnHold, "Hold.png"}, {btnSearchAboutItemByName, "Search.png"}, {btnOpenCash, "CashDrawer.png"},
+            {btnItemOfGroupPNL, "ItemOfGroup.png"}, {btnPrintLastInvoice, "Printer.png"}, {btnCloseAuto, "CloseAutoCash.png"},
+            {btnLoginPage, "login.png"}}
+        For Each pair In images
+            Dim file As String = System.IO.Path.Combine(mypath.FullName, "Images", pair.Value)
+            Dim box As PictureBox = TabP_TabImage.Controls.OfType(Of PictureBox)().OrderBy(Function(p) Math.Abs(p.Top - pair.Key.Top)).FirstOrDefault()
+            If box Is Nothing Then Continue For
+            box.SizeMode = PictureBoxSizeMode.Zoom
+            box.Image = If(System.IO.File.Exists(file), System.Drawing.Image.FromFile(file), Nothing)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' The customized-A4 box shows only while the A4 print type is the second one.
+    ''' </summary>
+    Private Sub hideGroups()
+        cb_Customized.Visible = (cmbA4Print.SelectedIndex = 1)
+    End Sub
+
+    ''' <summary>
+    ''' Fills the account boxes from the branch's AccountIntegration row.
+    ''' </summary>
+    Private Sub FillAccountIntegration()
+        Dim dt As DataTable = PrintCrystalReport.FillAccountIntegration()
+        If dt Is Nothing OrElse dt.Rows.Count = 0 Then Exit Sub
+        Dim row As DataRow = dt.Rows(0)
+        txtSalesAccount.Text = row("SalesAccount").ToString
+        txtReturnSalesAccount.Text = row("ReturnSalesAccount").ToString
+        txtPurchasesAccount.Text = row("PurchasesAccount").ToString
+        txtReturnPurchasesAccount.Text = row("ReturnPurchasesAccount").ToString
+        txtTaxAccount.Text = row("TaxAccount").ToString
+    End Sub
+
+    Private Sub ShowHideImgSize(ByVal bShow As Boolean)
+        lbl_ImgSize.Visible = bShow
+        lblImgDim.Visible = bShow
+        HScrollBar1.Visible = bShow
+    End Sub
+
+    Private Sub HideTabPage(ByVal tabPage As TabPage)
+        ' Removing the page detaches it from the control, so it must be re-added to show it again.
+        integrationTab.TabPages.Remove(tabPage)
+    End Sub
+
 End Class

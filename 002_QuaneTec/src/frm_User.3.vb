@@ -153,4 +153,52 @@ Partial Public Class frm_User
         End If
     End Sub
 
+    Private Sub HideTabPage(ByVal tabPage As TabPage)
+        ' Removing the page detaches it from the control, so it must be re-added to show it again.
+        TabControl1.TabPages.Remove(tabPage)
+    End Sub
+
+    Private Sub Load_TreeUsers()
+        ' One node per user group (Tag = group ID), holding its active users (Tag = user ID).
+        TreeUser.Nodes.Clear()
+        Dim dtGroup As DataTable = User.dtGetUserGroup(CompID, cmbBranches.SelectedValue)
+        For Each gRow As DataRow In dtGroup.Rows
+            Dim aNode0 As New TreeNode(gRow(IIf(InterfaceLanguage = InterfaceArabic, "UserGroup_ADesc", "UserGroup_EDesc")).ToString)
+            aNode0.Tag = gRow("UserGroup_ID").ToString
+            For Each uRow As DataRow In User.dtGetUsersByGroup(gRow("UserGroup_ID"), CompID, cmbBranches.SelectedValue).Rows
+                Dim aNode As New TreeNode(uRow("User_Full_Name").ToString)
+                aNode.Tag = uRow("Users_ID").ToString
+                aNode0.Nodes.Add(aNode)
+            Next
+            TreeUser.Nodes.Add(aNode0)
+            aNode0.ForeColor = Color.Red
+        Next
+    End Sub
+
+    Private Sub ClearComponetns()
+        For Each page As TabPage In TabControl1.TabPages
+            ClearControls(page)
+        Next
+    End Sub
+
+    Private Sub ClearControls(ByVal parent As Control)
+        For Each c As Control In parent.Controls
+            If TypeOf c Is TextBox Then
+                c.Text = ""
+            ElseIf TypeOf c Is CheckBox AndAlso c IsNot CB_PasswordsShow AndAlso c IsNot cmbPassShow Then
+                CType(c, CheckBox).Checked = False
+            Else
+                ClearControls(c)
+            End If
+        Next
+    End Sub
+
+    Private Sub DisableControls()
+        For Each page As TabPage In TabControl1.TabPages
+            For Each c As Control In page.Controls
+                c.Enabled = False
+            Next
+        Next
+    End Sub
+
 End Class

@@ -539,4 +539,81 @@ Partial Public Class frm_salesreportmaker
         End Try
 
     End Sub
+
+    Private Enum eTypeInvPrinting
+        InvTypeInvoiceTask = System.Windows.Forms.DialogResult.No
+        InvTypeInvoiceA4 = System.Windows.Forms.DialogResult.Yes
+    End Enum
+
+    Private Enum enuMSG
+        MSGSTOCK = 0
+    End Enum
+
+    Private Enum MassSetting
+        IncludeCashMadiTotal = 264
+    End Enum
+
+    Private _SCompNote As String
+    ''' <summary>
+    ''' The company note of the first branch, read once.
+    ''' </summary>
+    Private ReadOnly Property SCompNote As String
+        Get
+            If _SCompNote Is Nothing Then
+                Dim dt As DataTable = Branchs.GetAll_BranchsInformations(CompID)
+                _SCompNote = If(dt.Rows.Count > 0, dt.Rows(0)("CompNote").ToString, "")
+            End If
+            Return _SCompNote
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Tells how many listed invoices carry a sale date outside the chosen period.
+    ''' </summary>
+    Private Sub checkInvDate()
+        If dtAllMasterInvoice Is Nothing Then Exit Sub
+        Dim outside As Integer = 0
+        For Each row As DataRow In dtAllMasterInvoice.Rows
+            Dim d As Date
+            If Date.TryParse(row("Sell_Date").ToString, d) AndAlso (d.Date < dtpStartDate.Value.Date OrElse d.Date > dtpEndDate.Value.Date) Then outside += 1
+        Next
+        Dim msg As New frm_Msg(outside.ToString, False, 0)
+        msg.ShowDialog()
+        msg.Dispose()
+    End Sub
+
+    Private Sub VisibleKeyBoard()
+        If oskProcess Is Nothing OrElse oskProcess.HasExited Then
+            If oskProcess IsNot Nothing Then oskProcess.Close()
+            oskProcess = Process.Start("osk")
+        End If
+    End Sub
+    Private oskProcess As Process
+
+    ''' <summary>
+    ''' Shows the signature stored with the invoice's integration record, if any.
+    ''' </summary>
+    Private Sub ShowSign(ByVal invNo As Integer, ByVal PaymentType As Object)
+        PicSign.Visible = False
+        PicSign.Image = Nothing
+        Try
+            Dim dt As DataTable = SalesReportMaker.Get_IntegrationReport(invNo, "", "", Nothing)
+            If dt.Rows.Count > 0 AndAlso Not IsDBNull(dt.Rows(0).Item("Signature")) AndAlso dt.Rows(0).Item("Signature").ToString <> "" Then
+                Using ms As New MemoryStream(Convert.FromBase64String(dt.Rows(0).Item("Signature").ToString))
+                    PicSign.Image = Image.FromStream(ms)
+                End Using
+                PicSign.Visible = True
+            End If
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Reloads the totals and the invoice list for the entered range.
+    ''' </summary>
+    Private Sub GetValues()
+        FillExpenses()
+        FillGV_AllMasterInvoice()
+    End Sub
+
 End Class
