@@ -95,7 +95,7 @@ Partial Public Class MainForm
         ShowBackup = arrSetting(218) '' ShowBackup
         ' The front office opens modally before the rest of Load runs. The remaining setup waits
         ' until that dialog closes, and the dialog receives the same administrator row used above.
-        If Tos = "1" Then
+        If frm_Login.Tos = "1" Then
             Dim frm As New frmFrontOffice
             frm.dtCashier = dtAdministratorInformation
             frm.ShowDialog()
@@ -516,5 +516,21 @@ Partial Public Class MainForm
         frm.ShowDialog()
         frm.Dispose()
     End Sub
+
+    ''' <summary>
+    ''' The volume serial number of the drive the program runs from, or "" when it can't be read.
+    ''' </summary>
+    Private Function GetDriveSerialNumber() As String
+        Try
+            Dim drive As String = Path.GetPathRoot(Directory.GetCurrentDirectory()).TrimEnd("\"c)
+            Using searcher As New ManagementObjectSearcher("SELECT VolumeSerialNumber FROM Win32_LogicalDisk WHERE DeviceID = '" & drive & "'")
+                For Each disk As ManagementObject In searcher.Get()
+                    Return disk("VolumeSerialNumber").ToString
+                Next
+            End Using
+        Catch ex As Exception
+        End Try
+        Return ""
+    End Function
 
 End Class

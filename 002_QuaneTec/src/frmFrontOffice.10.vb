@@ -555,6 +555,7 @@ Partial Public Class frmFrontOffice
         If CmdCustomerIndexProcessing = False Then
             cmdCustumerName.SelectedIndex = 0
         End If
+        CmdCustomerIndexProcessing = False
 
         IsSplitAndMarge = vbFalse
         SourceInvoiceFromRePrint = vbFalse

@@ -285,4 +285,18 @@ Partial Public Class frmPayment2
         End Try
     End Sub
 
+
+    ''' <summary>
+    ''' Creates the table of the payments entered so far, once per invoice.
+    ''' </summary>
+    Private Sub CreateDT()
+        If DtMultiPayment IsNot Nothing Then Exit Sub
+        DtMultiPayment = New DataTable
+        DtMultiPayment.Columns.Add("PayID", GetType(Short))
+        DtMultiPayment.Columns.Add("PaymentType", GetType(String))
+        DtMultiPayment.Columns.Add("PayValue", GetType(Double))
+        DtMultiPayment.Columns.Add("PaymentEDesc", GetType(String))
+        DtMultiPayment.Columns.Add("isdebit", GetType(Boolean))
+        DtMultiPayment.Columns.Add("IsPaid", GetType(Boolean))
+    End Sub
 End Class

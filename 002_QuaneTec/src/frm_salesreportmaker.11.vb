@@ -600,7 +600,7 @@ Partial Public Class frm_salesreportmaker
             Dim dt As DataTable = SalesReportMaker.Get_IntegrationReport(invNo, "", "", Nothing)
             If dt.Rows.Count > 0 AndAlso Not IsDBNull(dt.Rows(0).Item("Signature")) AndAlso dt.Rows(0).Item("Signature").ToString <> "" Then
                 Using ms As New MemoryStream(Convert.FromBase64String(dt.Rows(0).Item("Signature").ToString))
-                    PicSign.Image = Image.FromStream(ms)
+                    PicSign.Image = New Bitmap(Image.FromStream(ms))
                 End Using
                 PicSign.Visible = True
             End If

@@ -535,3 +535,13 @@ Module gModule
     Public EncPass As String = ""
 
 End Module
+
+''' <summary>
+''' Page settings of the message pages; EnumeratorPage is the number of seconds frm_ErrorsPage
+''' stays open (its opr).
+''' </summary>
+Public Class clsgModule
+    Public Enum EnumeratorPage
+        opc_I = 3
+    End Enum
+End Class
