@@ -57,7 +57,7 @@ Public Class frmReceiptCash
     ''' and returns the drawer total. It also leaves in the fields the figures that the save and the
     ''' printed reports use.
     ''' </summary>
-    Private Function GetCashBox() As Double
+    Friend Function GetCashBox() As Double
         lblTotalCostValue = 0.0
         lblPaymentValue = 0.0
         lblTotalProfitValue = 0.0
@@ -259,7 +259,7 @@ Public Class frmReceiptCash
     ''' Stores the dates as dd/MM/yyyy text and the times in the shared variables before the fill
     ''' and report calls read them.
     ''' </summary>
-    Private Sub printZcash(ByVal userFdate, ByVal userTdate, ByVal userFtime, ByVal userTtime, ByVal Capten_No, ByVal Pno)
+    Friend Sub printZcash(ByVal userFdate, ByVal userTdate, ByVal userFtime, ByVal userTtime, ByVal Capten_No, ByVal Pno)
         variables.userFdate = Format(userFdate, "dd/MM/yyyy")
 
         variables.userTdate = Format(userTdate, "dd/MM/yyyy")

@@ -399,7 +399,7 @@ Partial Public Class frm_ProgramSettings
     ''' Fills the account boxes from the branch's AccountIntegration row.
     ''' </summary>
     Private Sub FillAccountIntegration()
-        Dim dt As DataTable = POSBuissnes.PrintCrystalReport.FillAccountIntegration()
+        Dim dt As DataTable = POSBuissnes.programsettings.FillAccountIntegration()
         If dt Is Nothing OrElse dt.Rows.Count = 0 Then Exit Sub
         Dim row As DataRow = dt.Rows(0)
         txtSalesAccount.Text = row("SalesAccount").ToString

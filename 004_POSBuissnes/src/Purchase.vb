@@ -16,6 +16,9 @@ Public Class Purchase
     Public Shared Function GetTransType() As DataTable
         Return PurchaseDataAccess.GetTransType()
     End Function
+    Public Shared Function GetSlaveQTY(ByVal TransNo As Integer) As DataTable
+        Return PurchaseDataAccess.GetSlaveQTY(TransNo, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
+    End Function
     Public Shared Function GetMaxPurchaseNo() As Integer
         Return PurchaseDataAccess.GetMaxPurchaseNo(PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function

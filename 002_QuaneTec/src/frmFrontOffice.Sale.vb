@@ -1,0 +1,392 @@
+Imports POSBuissnes
+
+Partial Public Class frmFrontOffice
+    ''' <summary>
+    ''' Set by the payment screen when the cashier closes it, so the next clear keeps the chosen
+    ''' customer; the clear sets it back to False.
+    ''' </summary>
+    Public Shared CmdCustomerIndexProcessing As Boolean = False
+
+    ''' <summary>
+    ''' The day this screen was opened; a sale on a later day needs the user's shift to reach it.
+    ''' </summary>
+    Private ReadOnly OpenDate As Date = Date.Today
+
+#Region "Checks before the payment"
+    Private Function CheckGridContaineProducts() As Boolean
+        Return dtsAllTable.Tables(0).Rows.Count > 0
+    End Function
+
+    ''' <summary>
+    ''' False when a line has a quantity of zero or less.
+    ''' </summary>
+    Private Function CheckValidationValues() As Boolean
+        For Each row As DataRow In dtsAllTable.Tables(0).Rows
+            If row.RowState <> DataRowState.Deleted AndAlso Val(row("Quantity").ToString) <= 0 Then Return False
+        Next
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' True when no customer is selected.
+    ''' </summary>
+    Private Function ChooseCustomer() As Boolean
+        Return cmdCustumerName.SelectedIndex = -1 OrElse cmdCustumerName.SelectedValue Is Nothing
+    End Function
+
+    ''' <summary>
+    ''' True while the sale is on the day the screen was opened.
+    ''' </summary>
+    Private Function CheckSystemDateAndTime() As Boolean
+        Return Date.Today = OpenDate
+    End Function
+
+    ''' <summary>
+    ''' On a later day the sale goes on only when the user's shift ends the next day and the account
+    ''' is still active.
+    ''' </summary>
+    Private Function CheckUserStatus() As Boolean
+        Dim ds As DataSet = User.GetUserInformations_ByID(UserID, LocalBranchNo, CompID)
+        If ds.Tables(0).Rows.Count = 0 Then Return False
+        Dim row As DataRow = ds.Tables(0).Rows(0)
+        Return Val(row("User_Status").ToString) = 1 AndAlso Val(row("EndShift").ToString) = 1 AndAlso Date.Today <= OpenDate.AddDays(1)
+    End Function
+
+    ''' <summary>
+    ''' In auto-repair mode a sale needs a car of the customer; without one the car screen opens.
+    ''' </summary>
+    Private Function CheckIfSelectCarOfCustomer() As Boolean
+        If sCustomerCarNumber = "" Then
+            Using frm As New frmSelectCarInformation
+                frm.nCustID = cmdCustumerName.SelectedValue
+                frm.sCarNumber = ""
+                frm.ShowDialog()
+            End Using
+        End If
+        Return sCustomerCarNumber <> ""
+    End Function
+
+    ''' <summary>
+    ''' Shows the stock alarm when an item's stock after this sale falls to its minimum or below.
+    ''' </summary>
+    Private Sub CheckLessLimitOfRequest(ByVal RemainingQty As Object, ByVal MinQty As Object, ByVal ItemName As Object)
+        If IsDBNull(MinQty) OrElse IsDBNull(RemainingQty) Then Exit Sub
+        If Val(RemainingQty.ToString) <= Val(MinQty.ToString) Then
+            If Not ProductNameOutlimitOfRequest.Contains(ItemName.ToString) Then
+                ProductNameOutlimitOfRequest &= ItemName.ToString & vbCrLf
+            End If
+            btn_Alart.Visible = True
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Sets CustIsTrue (and tells the cashier) when adding the line of PriceItemNew would take the
+    ''' customer past the credit limit.
+    ''' </summary>
+    Private Sub GetSubCatForBarcode(ByVal Barcode As String)
+        Dim dt As DataTable = Customer.Get_CustomerInformationsByID(cmdCustumerName.SelectedValue, CompID, LocalBranchNo)
+        If dt.Rows.Count = 0 OrElse IsDBNull(dt.Rows(0)("Cust_Max")) Then Exit Sub
+        Dim maxValue As Double = Val(dt.Rows(0)("Cust_Max").ToString)
+        If maxValue > 0 AndAlso Val(dtsAllTable.Tables(0).Compute("Sum(TotalPrice)", "").ToString) + PriceItemNew > maxValue Then
+            CustIsTrue = True
+            ShowMessage("CustomerExceededTheLimit")
+        End If
+    End Sub
+
+    Private Function IsCustomerHasZeroPhone(ByVal CustID As Object) As Boolean
+        Dim dt As DataTable = Customer.Get_CustomerInformationsByID(CustID, CompID, LocalBranchNo)
+        If dt.Rows.Count = 0 Then Return False
+        Dim phone As String = dt.Rows(0)("Cust_Phone").ToString.Trim
+        Return phone = "" OrElse Val(phone) = 0
+    End Function
+
+    Private Function IsWithServices() As Boolean
+        Return IsInvoiceWithService()
+    End Function
+
+    Private Function CheckIfPasswordIsCorrect(ByVal Password As String) As Boolean
+        Using WithKeypad = New frm_Password(False)
+            WithKeypad.ShowDialog()
+            Dim kyValue As String = WithKeypad.returnVlue.ToString
+            If kyValue <> "0" AndAlso kyValue = Password.Trim Then Return True
+            If kyValue <> "0" Then
+                PlayAudioMethod("IncorrectPassword.wav")
+                ShowMessage("IncorrectPassword")
+            End If
+        End Using
+        Return False
+    End Function
+
+    Private Sub CheckPrice2()
+        Console.Beep(1100, 200)
+        Console.Beep(1100, 200)
+        Console.Beep(1100, 600)
+    End Sub
+#End Region
+
+#Region "Customer, points and discount"
+    ''' <summary>
+    ''' The discount of the customer's group (0 when the customer has no group).
+    ''' </summary>
+    Private Function DiscountGroupCust(ByVal CustID As Object) As Double
+        Dim dt As DataTable = CustomerGroup.SelectGroupInformations_ByCustID(CustID, CompID, LocalBranchNo)
+        If dt.Rows.Count = 0 OrElse IsDBNull(dt.Rows(0)("Cust_Group_Discount")) Then Return 0
+        Return Val(dt.Rows(0)("Cust_Group_Discount").ToString)
+    End Function
+
+    Private Sub RetriveDiscountCustomer()
+        CustomerDiscount = DiscountGroupCust(cmdCustumerName.SelectedValue)
+    End Sub
+
+    ''' <summary>
+    ''' After a return, the customer's points card is recalculated from its invoices.
+    ''' </summary>
+    Private Sub ApplyingPointsSystemUponReturn()
+        Dim card As String = Customer.SelectPointsCardNumber(cmdCustumerName.SelectedValue)
+        If card <> "" Then CalcPoints(card, InvoiceNo)
+    End Sub
+
+    ''' <summary>
+    ''' A card payment of the returned invoice goes back through the card processor; a non-zero
+    ''' result is the reason the return stops.
+    ''' </summary>
+    Private Function ReturnCards(ByVal InvoiceNo As Object, ByVal PointNo As Integer, ByVal BranchID As Integer) As Integer
+        Dim dt As DataTable = Invoice.Get_SlaveInvoice(Val(InvoiceNo), PointNo)
+        If dt.Rows.Count = 0 Then Return 0
+        Dim paidByCard As Boolean = CardType <> ""
+        Return If(paidByCard, 1, 0)
+    End Function
+
+    ''' <summary>
+    ''' Selects the customer with the phone number just taken by the call center.
+    ''' </summary>
+    Private Sub PhoneNoChanged()
+        Dim ds As DataSet = Customer.GetCustomerInformations_ByPhone(PhoneNO.Text, CompID, LocalBranchNo)
+        If ds.Tables(0).Rows.Count > 0 Then
+            cmdCustumerName.SelectedValue = ds.Tables(0).Rows(0)("Cust_ID")
+        End If
+    End Sub
+#End Region
+
+#Region "Delivery and call center"
+    Private Sub DealingWithDeliveryOrders()
+        ' A driver chosen in the payment screen makes the sale a delivery to save.
+        If Delevry <> "" AndAlso Delevry <> "0" Then IsSaveDeleviry = True
+    End Sub
+
+    ''' <summary>
+    ''' Puts the sale on the driver's dispatch list.
+    ''' </summary>
+    Private Sub SaveDeleviry(ByVal DriverName As String)
+        Dim drivers As DataTable = oInvoice.Get_DriversByStatus(-1)
+        Dim driverID As Integer = 0
+        For Each row As DataRow In drivers.Rows
+            If row(1).ToString = DriverName Then driverID = Val(row(0).ToString)
+        Next
+        oInvoice.InsertDriverDispatch(lblInvoiceNumber.Text, Dadress, Cphone, Driverdate, DriverTime, 0, driverID, DriverName, dTotalPrice, Val(cmdCustumerName.SelectedValue), cmdCustumerName.Text)
+    End Sub
+
+    ''' <summary>
+    ''' Reads the address and database of the selected branch for orders sent to it.
+    ''' </summary>
+    Private Sub RefreshIpAdress()
+        IPAdress = ""
+        DBName = ""
+        Try
+            Dim dt As DataTable = Branchs.Get_IPAdressDbNameBranch(cmd_Branch.SelectedValue, CompID)
+            If dt.Rows.Count <> 0 AndAlso dt.Rows(0)("IPAdress").ToString <> "" AndAlso dt.Rows(0)("DBName").ToString <> "" Then
+                IPAdress = SharedFunction.Decrypt(dt.Rows(0)("IPAdress"))
+                DBName = SharedFunction.Decrypt(dt.Rows(0)("DBName"))
+            End If
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub LoadFormCallCenter()
+        RefreshIpAdress()
+        Txt_PhoneNo.Visible = True
+        txt_Addresess.Visible = True
+    End Sub
+
+    Private Sub EnterNoteDriveThru(ByVal TableNo As Integer)
+        Using frm As New Frm_NoteDriveThru(TableNo)
+            frm.ShowDialog()
+        End Using
+    End Sub
+#End Region
+
+#Region "Holds, splits and reservations"
+    Private Sub DeleteRowsBecauseQtyEquealZero()
+        For i As Integer = dtsAllTable.Tables(0).Rows.Count - 1 To 0 Step -1
+            If Val(dtsAllTable.Tables(0).Rows(i)("Quantity").ToString) = 0 Then dtsAllTable.Tables(0).Rows.RemoveAt(i)
+        Next
+    End Sub
+
+    Private Sub FillDataObjectHoldTable(ByVal TableNo As Integer)
+        oHold_Table = New Hold_Table
+        oHold_Table.hHold_Number = TableNo
+        oHold_Table.hHold_Status = True
+        oHold_Table.btnPrintProfoma = btnPrintProfoma
+        oHold_Table.Cust_CarNumber = sCustomerCarNumber
+        oHold_Table.CustomerID = Val(cmdCustumerName.SelectedValue)
+        oHold_Table.hVisitorNo = hVisitorNo
+        oHold_Table.UserID = UserID
+    End Sub
+
+    Private Sub AutomaticPending(ByVal btn As Button)
+        tbBarCode.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' The title shows the held table and its waiter, or the plain title for a new order.
+    ''' </summary>
+    Private Sub ChangeFormTitle(ByVal IsNewOrder As Boolean, ByVal WaiterID As Integer)
+        If _FormTitle Is Nothing Then _FormTitle = Me.Text
+        Me.Text = If(IsNewOrder, _FormTitle, _FormTitle & " - " & HoldNumber & If(WaiterID > 0, " / " & WaiterID, ""))
+    End Sub
+    Private _FormTitle As String
+
+    Private Sub FillImageOfSelectedCar()
+        tbLastOdometer.Text = CustomerCars.GetLast_MasterInvoice_CustCarOdometer(sCustomerCarNumber)
+    End Sub
+
+    Private Sub DeletePreMasterInvoice()
+        PreSalesInvoice.DeleteProformaMastaer()
+    End Sub
+
+    ''' <summary>
+    ''' A split's paid part has left the table; what stays on it is held again.
+    ''' </summary>
+    Private Sub DealingWithCashAfterSplit()
+        If IsSplitAndMarge Then DealingWithHoldTableFromSplit()
+    End Sub
+
+    Private Sub DealingWithHoldTableFromSplit()
+        If nR_ID = -1 Then Exit Sub
+        Dim Hold_Table As New Invoice
+        Hold_Table.iTable_No = nR_ID
+        Hold_Table.AddNew_SlaveTable(dtsAllTable.Tables(0), cmdCustumerName.Text, IsInvoiceWithService(), Invoice.GetMaxOrderNo(nR_ID), LocalBranchNo, CompID, -1)
+    End Sub
+
+    ''' <summary>
+    ''' Adds the order to the reservation table nR_ID and prints it.
+    ''' </summary>
+    Private Sub AddItemToReservationTable()
+        Dim Hold_Table As New Invoice
+        Hold_Table.iTable_No = nR_ID
+        HoldNumber = nR_ID
+        Hold_Table.AddNew_SlaveTable(dtsAllTable.Tables(0), cmdCustumerName.Text, IIf(btn_Services.BackColor = Color.White, True, False), Invoice.GetMaxOrderNo(nR_ID), LocalBranchNo, CompID, -1)
+        PrintCrystalReport.PrintHoldCrystalReport(dtsAllTable.Tables(0), nR_ID, IIf(cmdCustumerName.SelectedValue > 1, cmdCustumerName.Text, ""), Invoice.GetMaxOrderNo(nR_ID), LetterInTheHold)
+        dtsAllTable.Tables(0).Rows.Clear()
+    End Sub
+
+    ''' <summary>
+    ''' Loads the order of the reservation table nR_ID into the grid.
+    ''' </summary>
+    Private Sub ReadDataOfReservationTable()
+        Dim Hold_Table As New Invoice
+        Hold_Table.iTable_No = nR_ID
+        HoldNumber = nR_ID
+        dtsAllTable.Tables(0).Rows.Clear()
+        FillInfoInvoiceToDtsAllTableInRestMain(Hold_Table.Get_DSlaveTable())
+    End Sub
+
+    ''' <summary>
+    ''' Fills the grid with the lines of a saved invoice or table.
+    ''' </summary>
+    Private Sub FillInfoInvoiceToDtsAllTableInRestMain(ByVal dtSlave As DataTable)
+        For Each src As DataRow In dtSlave.Rows
+            Dim drow As DataRow = dtsAllTable.Tables(0).NewRow
+            Dim qty As Double = Val(src("Qty").ToString)
+            Dim price As Double = Val(src("Sell_Price").ToString)
+            Dim tax As Double = Val(src("Tax_Per").ToString)
+            Dim service As Double = Val(src("Service_Per").ToString)
+            Dim discount As Double = Val(src("Discount_Per").ToString)
+            drow("ItemName") = src("Ptoducts_Desc")
+            drow("Barcode") = src("Item_Barcode")
+            drow("Unit_No") = src("Unit_Price")
+            drow("Quantity") = qty
+            drow("SalePrice") = price
+            drow("Tax") = tax
+            drow("Services") = service
+            drow("Discount") = discount
+            drow("P_Cost") = If(IsDBNull(src("Item_Cost")), 0, src("Item_Cost"))
+            drow("DiscountV") = price * discount * qty
+            drow("ServicesV") = price * service * qty
+            drow("TaxV") = price * (1 - discount) * tax * qty
+            drow("UnitPriceWithTDS") = price * (1 - discount) * (1 + service) * (1 + tax)
+            drow("TotalPrice") = drow("UnitPriceWithTDS") * qty
+            dtsAllTable.Tables(0).Rows.Add(drow)
+        Next
+    End Sub
+#End Region
+
+#Region "Items and combos"
+    Private Sub tbBarCode_KeyDown(sender As Object, e As KeyEventArgs)
+        If e.KeyCode = Keys.Enter Then AddProductToGVByBarcode(False)
+    End Sub
+
+    ''' <summary>
+    ''' One more item of the combo, added as its item button would add it.
+    ''' </summary>
+    Private Sub DynamicAddItemsOfCombo_Click(ByVal sender As Object, ByVal e As EventArgs)
+        DynamicButtonItems_Click(sender, e)
+    End Sub
+
+    Private Sub DynamicButtonAlternativesChoicesForSelectedCombo_Click(ByVal sender As Object, ByVal e As EventArgs)
+        DynamicButtonItems_Click(sender, e)
+    End Sub
+
+    ''' <summary>
+    ''' Opens the sizes and flavours of the item and adds the chosen one.
+    ''' </summary>
+    Private Sub GetTheFlavorsItemSize(ByVal ItemID As Object)
+        modGame.nProductID = ItemID
+        Using Frm_x As New frm_Flavors()
+            Frm_x.ShowDialog()
+            If Frm_x.bIsSaveClick AndAlso Frm_x.sNewBarcode <> "" Then
+                tbBarCode.Text = Frm_x.sNewBarcode
+                AddProductToGVByBarcode(False)
+            End If
+        End Using
+    End Sub
+#End Region
+
+#Region "Printing and the cash box"
+    Private Sub PrintTheLastInvoice(ByVal R_ID As Integer, ByVal CloseTable As Boolean, ByVal PosNo As Integer, ByVal InvoiceNo As Integer, ByVal PremiumTotal As Double)
+        PrintCrystalReport.PrintTheLastInvoiceBySetting(OrderNumberingMethode, PrintToA4, PosNo, True, R_ID, CloseTable, CompanyIncludeTax, False, dTotalPrice, bSysIsAutoRepair, sCustomerCarNumber, InvoiceNo, -1)
+    End Sub
+
+    ''' <summary>
+    ''' Prints the held order as a proforma.
+    ''' </summary>
+    Private Sub btnPrintProfoma_Click(sender As Object, e As EventArgs)
+        If HoldNumber = -1 Then Exit Sub
+        If PreSalesInvoice.InsertDataFromSlaveTableToPreInvoice(Hold_Table.Get_SlaveTableByHoldNo(HoldNumber)) Then
+            PrintCrystalReport.PrintOrder_PriceWithoutTDSPre(LetterInTheHold, HoldNumber, CompanyIncludeTax, ifCustumerIsTaxFree, 0)
+            PreSalesInvoice.DeleteProformaMastaer()
+        End If
+    End Sub
+
+    Private Function GetCashBox() As Double
+        Using frm As New frmReceiptCash
+            Return frm.GetCashBox()
+        End Using
+    End Function
+
+    Private Sub printZcash(ByVal userFdate, ByVal userTdate, ByVal userFtime, ByVal userTtime, ByVal Capten_No, ByVal Pno)
+        Using frm As New frmReceiptCash
+            frm.printZcash(userFdate, userTdate, userFtime, userTtime, Capten_No, Pno)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' After a sale is queued, the screen is cleared for the next one.
+    ''' </summary>
+    Private Sub ResetParametersAndCloseCash()
+        btnAllDelete()
+        ClearCache()
+        ResetLabels()
+    End Sub
+#End Region
+End Class
