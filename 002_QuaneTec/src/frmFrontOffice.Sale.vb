@@ -89,7 +89,7 @@ Partial Public Class frmFrontOffice
         Dim maxValue As Double = Val(dt.Rows(0)("Cust_Max").ToString)
         If maxValue > 0 AndAlso Val(dtsAllTable.Tables(0).Compute("Sum(TotalPrice)", "").ToString) + PriceItemNew > maxValue Then
             CustIsTrue = True
-            ShowMessage("CustomerExceededTheLimit")
+            ShowMessage("InvValueGreaterThanCustBalance")
         End If
     End Sub
 
@@ -147,14 +147,13 @@ Partial Public Class frmFrontOffice
     End Sub
 
     ''' <summary>
-    ''' A card payment of the returned invoice goes back through the card processor; a non-zero
-    ''' result is the reason the return stops.
+    ''' An invoice paid through the card terminal integration is refunded at the terminal, which the
+    ''' program can't reach: its return stops with reason 1 and the cashier is told.
     ''' </summary>
     Private Function ReturnCards(ByVal InvoiceNo As Object, ByVal PointNo As Integer, ByVal BranchID As Integer) As Integer
-        Dim dt As DataTable = Invoice.Get_SlaveInvoice(Val(InvoiceNo), PointNo)
-        If dt.Rows.Count = 0 Then Return 0
-        Dim paidByCard As Boolean = CardType <> ""
-        Return If(paidByCard, 1, 0)
+        If MassIntegration.GetAllMasterIntegration(Val(InvoiceNo)).Rows.Count = 0 Then Return 0
+        ShowMessage("ReturnCardNotComplete")
+        Return 1
     End Function
 
     ''' <summary>

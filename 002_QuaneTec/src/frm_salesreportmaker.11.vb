@@ -549,8 +549,12 @@ Partial Public Class frm_salesreportmaker
         MSGSTOCK = 0
     End Enum
 
+    ''' <summary>
+    ''' Setting numbers read by name. No settings screen writes 265 yet; while the point has no such
+    ''' setting, the read fails and the cash is left out of the net total.
+    ''' </summary>
     Private Enum MassSetting
-        IncludeCashMadiTotal = 264
+        IncludeCashMadiTotal = 265
     End Enum
 
     Private _SCompNote As String
