@@ -357,7 +357,7 @@ Partial Public Class frm_Customer
     ''' </summary>
     Private Sub SaveApi()
         Try
-            Call New APIProject.ClsCustomer().POSTCustomer("https://api.yelo.red/open/customer/add", APIKey, txtCustName.Text, "", txtCustEMail.Text, txtCustPhone.Text, "")
+            Call New APIProject.ClsCustomer().POSTCustomer("https://api.yelo.red/open/admin/customer/add", APIKey, txtCustName.Text, "", txtCustEMail.Text, txtCustPhone.Text, "")
         Catch ex As Exception
         End Try
     End Sub
