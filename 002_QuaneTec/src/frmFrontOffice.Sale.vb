@@ -35,9 +35,11 @@ Partial Public Class frmFrontOffice
     End Function
 
     ''' <summary>
-    ''' True while the sale is on the day the screen was opened.
+    ''' True while the sale is on the day the screen was opened, or when the settings screen's
+    ''' system-date check (shown from setting 143) is off.
     ''' </summary>
     Private Function CheckSystemDateAndTime() As Boolean
+        If arrSetting(143).ToString <> "True" AndAlso Val(arrSetting(143).ToString) = 0 Then Return True
         Return Date.Today = OpenDate
     End Function
 
