@@ -2,8 +2,8 @@
 # Starts the program (002) the way an installed till starts: the stand-ins first, then QuaneTec.exe
 # from its output folder under Xvfb (or on $DISPLAY when one is set). A new working folder gets the
 # files that an installation brings: pos.txt (point 1), "Setup mass.txt" (1: run the first-run
-# wizard, which creates the database on the SQL Server stand-in and writes CS.txt) and
-# LoginLanguage.txt (1 English, 2 Arabic).
+# wizard, which creates the database on the SQL Server stand-in and writes CS.txt),
+# LoginLanguage.txt (1 English, 2 Arabic) and Tos.txt ("server" only on the head-office machine).
 set -euo pipefail
 root="$(cd "$(dirname "$0")/.." && pwd)"
 dotnet build "$root/002_QuaneTec/src/QuaneTec.vbproj" -v q -nologo >/dev/null
@@ -11,6 +11,7 @@ dotnet build "$root/002_QuaneTec/src/QuaneTec.vbproj" -v q -nologo >/dev/null
 cd "$root/002_QuaneTec/src/bin/Debug"
 [ -f pos.txt ] || printf '1' > pos.txt
 [ -f "Setup mass.txt" ] || printf '1' > "Setup mass.txt"
+[ -f Tos.txt ] || printf 'till' > Tos.txt
 [ -f LoginLanguage.txt ] || printf '%s' "${POS_LANGUAGE:-1}" > LoginLanguage.txt
 export MONO_IOMAP=all PATH="$root/stubs/Programs:$PATH" POS_SPOOL="${POS_SPOOL:-$PWD/spool}"
 cp -f "$root/stubs/Programs/opendrw" . 2>/dev/null || true
