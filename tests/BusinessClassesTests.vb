@@ -43,15 +43,6 @@ Public Class BusinessClassesTests
     End Sub
 
     <Fact>
-    Public Sub PointsCardIsOpenedAndItsTotalReplaced()
-        Assert.False(SysPoints.IsCustomerhasPoints("PC-77"))
-        Assert.True(SysPoints.Insert_PointsForCustomer("PC-77", 12.5D))
-        Assert.True(SysPoints.IsCustomerhasPoints("PC-77"))
-        Assert.True(SysPoints.Update_PointsForCustomer("PC-77", 20D))
-        Assert.Equal(20D, SysPoints.Get_PointsValue("PC-77"))
-    End Sub
-
-    <Fact>
     Public Sub NewPurchaseInvoiceTakesTheNextNumberAndIsListed()
         Dim before = Purchase.GetMaxPurchaseNo()
         Purchase.PNo = 0
@@ -66,21 +57,6 @@ Public Class BusinessClassesTests
         RecepitCash.SaveRecepitCash(no, Date.Now, 1, 1, 75.25, "", "1", "80", 100, 0)
         Assert.Equal(no + 1, RecepitCash.GetMaxRecepitCash())
         Assert.Equal(75.25, RecepitCash.GetValueOfReceiptValue(Date.Today.ToShortDateString, Date.Today.ToShortDateString, "00:00", "23:59"))
-    End Sub
-
-    <Fact>
-    Public Sub SmsSettingIsSavedAndListed()
-        Assert.Equal(0, SMS.InsertSMS(True, 7, "Your order is ready", "", "10:30", 2))
-        Dim row = SMS.GetData().Rows.Cast(Of DataRow)().Single(Function(r) CInt(r("KeyNo")) = 7)
-        Assert.Equal("Your order is ready", row("MsgText"))
-    End Sub
-
-    <Fact>
-    Public Sub OrderSentToTheScreensIsListedUntilCompleted()
-        Assert.True(ScreenTransactions.Insert_ScreenTransaction(1, A_SharedClass.enOrderStatus.InProcess.ToString, Date.Now, 0, 12, 1, 1, 1, "no onions"))
-        Dim order = ScreenTransactions.Get_AllScreenTransactions().Rows.Cast(Of DataRow)().Single(Function(r) CInt(r("Table_No")) = 12)
-        Assert.Equal("no onions", order("Notes"))
-        Assert.Equal(1, ScreenTransactions.Get_TransByTableNo("12").Rows.Count)
     End Sub
 
     <Fact>

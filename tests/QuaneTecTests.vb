@@ -1,0 +1,115 @@
+Imports System.IO
+Imports POSBuissnes
+Imports QuaneTec
+
+' The program's own forms and classes (002), each created and driven the way its caller does it,
+' on the wizard's database. The dialogs are shown modeless and their buttons pressed, since
+' ShowDialog would wait for a hand on the screen.
+<Collection("WizardDatabase")>
+Public Class QuaneTecTests
+    Private ReadOnly db As WizardDatabase
+
+    Public Sub New(db As WizardDatabase)
+        Me.db = db
+        Directory.SetCurrentDirectory(db.Folder)
+        PrintCrystalReport.r_CompID = 1
+        PrintCrystalReport.r_BranchID = 1
+        User._CompID = 1
+        User._BranchID = 1
+        ' The login screen sets the language that each form's Load translates its captions to.
+        modGame.InterfaceLanguage = modGame.InterfaceEnglish
+    End Sub
+
+    <Fact>
+    Public Sub PasswordPromptHandsBackTheKeyedDigits()
+        Using prompt As New frm_Password(False)
+            prompt.Show()
+            For Each key In {prompt.button1, prompt.button2, prompt.button9, prompt.Btn_Backspace, prompt.button4, prompt.done}
+                key.PerformClick()
+            Next
+            Assert.Equal("124", prompt.returnVlue)
+            Assert.Equal(DialogResult.OK, prompt.DialogResult)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PriceKeypadHandsBackTheKeyedNumber()
+        Using keypad As New frm_KeypadTotalPrice(5)
+            keypad.Show()
+            For Each key In {keypad.button1, keypad.button2, keypad.btn_Point, keypad.button5, keypad.btn_Point, keypad.done}
+                key.PerformClick()
+            Next
+            Assert.Equal("12.5", keypad.returnVlue)
+            Assert.Equal(DialogResult.OK, keypad.DialogResult)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ReportViewerShowsTheTaxReportThatTheProgramBuilds()
+        ' As frm_TaxReport's print button: the viewer gets the report that PrintCrystalReport builds.
+        Dim day = New Date(2024, 9, 7).ToShortDateString
+        Using viewer As New frmCrystal_ReportsViewer
+            viewer.r = PrintCrystalReport.printNetTax(day, day)
+            viewer.Show()
+            Dim shown = viewer.CrystalReportViewer.Controls(0).Text
+            Assert.Contains("NetTaxByDay", shown)
+            Assert.Contains("FromDate = " & day, shown)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ReceiptVoucherFormSavesTheVoucher()
+        Using form As New frm_ReceiptVoucher
+            form.Show()
+            Dim no = CInt(form.txtReceiptVouchNo.Text)
+            form.cmbCustomer.SelectedValue = 1
+            form.txtValue.Text = "42.5"
+            form.txtStatment.Text = "Paid at the counter"
+            form.btn_Save.PerformClick()
+            Dim row = POSDataAccess.ReceiptVoucherData.SelectReceiptVouchInformations_ByID(no).Tables(0).Rows(0)
+            Assert.Equal(42.5, CDbl(row("Receipt_Voucher_Val")))
+            Assert.Equal("Paid at the counter", row("Statment"))
+            Assert.Equal(CStr(no + 1), form.txtReceiptVouchNo.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SettingsScreenFollowsTheUsersReceivablesRight()
+        db.Scalar("UPDATE UserPremissions SET ReceivablesSales = 0 WHERE User_ID = 1")
+        variables.User_ID = 1
+        Using settings As New frm_Settings(True, True, True, True)
+            settings.Show()
+            Assert.False(settings.Btn_ReceivablesSales1.Enabled)
+        End Using
+        db.Scalar("UPDATE UserPremissions SET ReceivablesSales = 1 WHERE User_ID = 1")
+    End Sub
+
+    <Fact>
+    Public Sub PointsAreGivenToANewCardAndAddedToItsTotal()
+        Dim card As New ClsSysPoints With {.PointCardNo = "PC-78", .NewPointsValue = 12.5D}
+        Assert.True(card.Give_Points())
+        card.NewPointsValue = 7.5D
+        Assert.True(card.Give_Points())
+        Assert.Equal(20D, card.Get_PointsValue())
+    End Sub
+
+    <Fact>
+    Public Sub SmsScreenShowsTheSavedMessage()
+        Assert.Equal(0, SMS.InsertSMS(True, 7, "Your order is ready", "", "10:30", 2))
+        Using screen As New Frm_SMS
+            screen.Show()
+            Assert.Equal("Your order is ready", screen.txt_MsgText.Text)
+            Assert.Equal("7", screen.txt_KeyNo.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DriveThruNoteShowsTheOrdersNoteFromTheScreens()
+        ' As the sales screen sends a held table to the order screens (DealingWithScreenTransactions).
+        Assert.True(ScreenTransactions.Insert_ScreenTransaction(1, A_SharedClass.enOrderStatus.InProcess.ToString, Date.Now, 0, 14, 1, 1, 1, "extra ice"))
+        Using note As New Frm_NoteDriveThru(14)
+            note.Show()
+            Assert.Equal("extra ice", note.txtNote.Text)
+        End Using
+    End Sub
+End Class
