@@ -54,6 +54,7 @@ Public Class QuaneTecTests
             Dim shown = viewer.CrystalReportViewer.Controls(0).Text
             Assert.Contains("NetTaxByDay", shown)
             Assert.Contains("FromDate = " & day, shown)
+            Assert.Contains("Inv_No | User_Full_Name | Sell_Date | TotalSellPrice", shown)
         End Using
     End Sub
 
@@ -112,4 +113,36 @@ Public Class QuaneTecTests
             Assert.Equal("extra ice", note.txtNote.Text)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub ItemSearchExportWritesTheFoundItemsToAFile()
+        db.Scalar("INSERT INTO MainCategories (Cat_ID, Cat_ADesc, Cat_EDesc, CompID, BranchID) VALUES (81, N'Spices', N'Spices', 1, 1)")
+        db.Scalar("INSERT INTO SubCategories (Sub_Cat_ID, Sub_Cat_ADesc, Sub_Cat_EDesc, Cat_No, CompID, BranchID) VALUES (82, N'Whole', N'Whole', 81, 1, 1)")
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_SubCat_No, P_Cat_No, P_Unit_No, P_Tax, P_Price1, P_Cost, P_Current_Qnty, P_IsActive, CompID, BranchID) VALUES (N'8101', N'8101', N'Saffron', N'Saffron', 82, 81, 1, 1, 9, 4, 3, 1, 1, 1)")
+        ' The point number file that the first-run setup leaves beside CS.txt.
+        File.WriteAllText(Path.Combine(db.Folder, "pos.txt"), "1")
+        Dim saved = Path.Combine(db.Folder, "items.csv")
+        Using search As New frm_SearchAboutItemByPartOfName("Saffron", False, 1), answer As New Timer With {.Interval = 200}
+            search.Show()
+            Assert.Equal(1, search.GV_ItemInformationByName.Rows.Count)
+            ' The test answers the save dialog as the user would: it types the file's name and presses Save.
+            AddHandler answer.Tick, Sub()
+                                        answer.Stop()
+                                        Dim dialog = Application.OpenForms.Cast(Of Form)().Single(Function(f) f.Modal)
+                                        Dim controls = AllControls(dialog)
+                                        controls.OfType(Of ComboBox)().First(Function(c) c.Text = "Mass").Text = saved
+                                        controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Save").PerformClick()
+                                    End Sub
+            answer.Start()
+            search.Btn_ExportTo.PerformClick()
+        End Using
+        Dim lines = File.ReadAllLines(saved)
+        Assert.Equal(2, lines.Length)
+        Assert.StartsWith("Saffron", lines(1))
+        Assert.EndsWith("Spices", lines(1))
+    End Sub
+
+    Private Shared Function AllControls(parent As Control) As IEnumerable(Of Control)
+        Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(AllControls(c)))
+    End Function
 End Class
