@@ -43,15 +43,6 @@ Public Class BusinessClassesTests
     End Sub
 
     <Fact>
-    Public Sub NewPurchaseInvoiceTakesTheNextNumberAndIsListed()
-        Dim before = Purchase.GetMaxPurchaseNo()
-        Purchase.PNo = 0
-        Assert.True(Purchase.AddNew_MasterPurchase(1, 1, 1, 1, 1, 1, 7, 1, 1, -1, -1, -1, 1, 50, 0, New DataTable, "S-1", "", False, False, Date.Today, 0, True, False, Nothing, Nothing, False))
-        Assert.Equal(before + 1, Purchase.GetMaxPurchaseNo())
-        Assert.Contains(Purchase.dtAllMasterPurchasess().Rows.Cast(Of DataRow)(), Function(r) CInt(r("Purchase_No")) = before + 1)
-    End Sub
-
-    <Fact>
     Public Sub CashReceiptTakesTheNextNumberAndCountsInItsDay()
         Dim no = RecepitCash.GetMaxRecepitCash()
         RecepitCash.SaveRecepitCash(no, Date.Now, 1, 1, 75.25, "", "1", "80", 100, 0)

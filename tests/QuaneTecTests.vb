@@ -115,6 +115,36 @@ Public Class QuaneTecTests
     End Sub
 
     <Fact>
+    Public Sub NewPurchaseTakesTheNextNumberAndIsListedInTheDaysPurchases()
+        ' As the purchase screen (Frm_PurchaseGalvazo) saves a new purchase invoice.
+        Dim before = Purchase.GetMaxPurchaseNo()
+        Purchase.PNo = 0
+        Assert.True(Purchase.AddNew_MasterPurchase(1, 1, 1, 1, 1, 1, 7, 1, 1, -1, -1, -1, 1, 50, 0, New DataTable, "S-1", "", False, False, Date.Today, 0, True, False, Nothing, Nothing, False))
+        Assert.Equal(before + 1, Purchase.GetMaxPurchaseNo())
+        Using list As New frm_AllPurchasesOfTheCurrentDay
+            list.Show()
+            Assert.Contains(list.gvAllMasterPurchases.Rows.Cast(Of DataGridViewRow)(), Function(r) CInt(r.Cells("Col_PurchaseNo").Value) = before + 1)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CashHandedOverIsTakenOutOfTheDrawerTotal()
+        ' The sales screen reads the drawer total from frmReceiptCash.GetCashBox and saves the hand-over.
+        ' The login screen sets the machine's short date to dd/MM/yyyy, which the drawer's queries read.
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+        Try
+            Using drawer As New frmReceiptCash
+                Dim before = drawer.GetCashBox()
+                RecepitCash.SaveRecepitCash(RecepitCash.GetMaxRecepitCash, Date.Now, 1, 1, 30, "", "1", before, 0, 0)
+                Assert.Equal(before - 30, drawer.GetCashBox(), 2)
+            End Using
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ItemSearchExportWritesTheFoundItemsToAFile()
         db.Scalar("INSERT INTO MainCategories (Cat_ID, Cat_ADesc, Cat_EDesc, CompID, BranchID) VALUES (81, N'Spices', N'Spices', 1, 1)")
         db.Scalar("INSERT INTO SubCategories (Sub_Cat_ID, Sub_Cat_ADesc, Sub_Cat_EDesc, Cat_No, CompID, BranchID) VALUES (82, N'Whole', N'Whole', 81, 1, 1)")
