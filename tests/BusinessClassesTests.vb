@@ -45,9 +45,11 @@ Public Class BusinessClassesTests
     <Fact>
     Public Sub CashReceiptTakesTheNextNumberAndCountsInItsDay()
         Dim no = RecepitCash.GetMaxRecepitCash()
+        Dim day = Date.Today.ToShortDateString
+        Dim before = RecepitCash.GetValueOfReceiptValue(day, day, "00:00", "23:59")
         RecepitCash.SaveRecepitCash(no, Date.Now, 1, 1, 75.25, "", "1", "80", 100, 0)
         Assert.Equal(no + 1, RecepitCash.GetMaxRecepitCash())
-        Assert.Equal(75.25, RecepitCash.GetValueOfReceiptValue(Date.Today.ToShortDateString, Date.Today.ToShortDateString, "00:00", "23:59"))
+        Assert.Equal(before + 75.25, RecepitCash.GetValueOfReceiptValue(day, day, "00:00", "23:59"), 2)
     End Sub
 
     <Fact>
