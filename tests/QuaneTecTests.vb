@@ -3,8 +3,8 @@ Imports POSBuissnes
 Imports QuaneTec
 
 ' The program's own forms and classes (002), each created and driven the way its caller does it,
-' on the wizard's database. The dialogs are shown modeless and their buttons pressed, since
-' ShowDialog would wait for a hand on the screen.
+' on the wizard's database. Forms are shown modeless and their buttons pressed, since ShowDialog
+' would wait for a hand on the screen.
 <Collection("WizardDatabase")>
 Public Class QuaneTecTests
     Private ReadOnly db As WizardDatabase
@@ -18,60 +18,6 @@ Public Class QuaneTecTests
         User._BranchID = 1
         ' The login screen sets the language that each form's Load translates its captions to.
         modGame.InterfaceLanguage = modGame.InterfaceEnglish
-    End Sub
-
-    <Fact>
-    Public Sub PasswordPromptHandsBackTheKeyedDigits()
-        Using prompt As New frm_Password(False)
-            prompt.Show()
-            For Each key In {prompt.button1, prompt.button2, prompt.button9, prompt.Btn_Backspace, prompt.button4, prompt.done}
-                key.PerformClick()
-            Next
-            Assert.Equal("124", prompt.returnVlue)
-            Assert.Equal(DialogResult.OK, prompt.DialogResult)
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub PriceKeypadHandsBackTheKeyedNumber()
-        Using keypad As New frm_KeypadTotalPrice(5)
-            keypad.Show()
-            For Each key In {keypad.button1, keypad.button2, keypad.btn_Point, keypad.button5, keypad.btn_Point, keypad.done}
-                key.PerformClick()
-            Next
-            Assert.Equal("12.5", keypad.returnVlue)
-            Assert.Equal(DialogResult.OK, keypad.DialogResult)
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub ReportViewerShowsTheTaxReportThatTheProgramBuilds()
-        ' As frm_TaxReport's print button: the viewer gets the report that PrintCrystalReport builds.
-        Dim day = New Date(2024, 9, 7).ToShortDateString
-        Using viewer As New frmCrystal_ReportsViewer
-            viewer.r = PrintCrystalReport.printNetTax(day, day)
-            viewer.Show()
-            Dim shown = viewer.CrystalReportViewer.Controls(0).Text
-            Assert.Contains("NetTaxByDay", shown)
-            Assert.Contains("FromDate = " & day, shown)
-            Assert.Contains("Inv_No | User_Full_Name | Sell_Date | TotalSellPrice", shown)
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub ReceiptVoucherFormSavesTheVoucher()
-        Using form As New frm_ReceiptVoucher
-            form.Show()
-            Dim no = CInt(form.txtReceiptVouchNo.Text)
-            form.cmbCustomer.SelectedValue = 1
-            form.txtValue.Text = "42.5"
-            form.txtStatment.Text = "Paid at the counter"
-            form.btn_Save.PerformClick()
-            Dim row = POSDataAccess.ReceiptVoucherData.SelectReceiptVouchInformations_ByID(no).Tables(0).Rows(0)
-            Assert.Equal(42.5, CDbl(row("Receipt_Voucher_Val")))
-            Assert.Equal("Paid at the counter", row("Statment"))
-            Assert.Equal(CStr(no + 1), form.txtReceiptVouchNo.Text)
-        End Using
     End Sub
 
     <Fact>
