@@ -1,0 +1,264 @@
+Partial Public Class MainForm
+    ''' <summary>
+    ''' Opens frm as a child window unless one of its name is already open (that one is brought to
+    ''' the front and frm is dropped), then hides the main buttons as the other menu items do.
+    ''' </summary>
+    Private Sub ShowChild(ByVal frm As Form)
+        If IsLoaded(frm.Name) Then
+            frm.Dispose()
+        Else
+            frm.MdiParent = Me
+            frm.Show()
+            UnVisibleBtn()
+        End If
+    End Sub
+
+    Private Sub btnInvoice_Click(sender As Object, e As EventArgs) Handles btnInvoice.Click
+        Dim frm As New frmFrontOffice
+        frm.dtCashier = dtAdministratorInformation
+        frm.ShowDialog()
+        frm.Dispose()
+    End Sub
+
+    Private Sub btn_Pucchase_Click(sender As Object, e As EventArgs) Handles btn_Pucchase.Click, فاتورةمشترياتToolStripMenuItem.Click
+        Dim frm As New frmPurchase
+        frm.dtCashier = dtAdministratorInformation
+        frm.ShowDialog()
+        frm.Dispose()
+    End Sub
+
+    Private Sub btn_Products_Click(sender As Object, e As EventArgs) Handles btn_Products.Click, تعريفالموادToolStripMenuItem.Click
+        ' The menu item follows the same ShowProducts right that enables the button.
+        If btn_Products.Enabled Then ShowChild(New frm_Products)
+    End Sub
+
+    Private Sub btn_SalesReport_Click(sender As Object, e As EventArgs) Handles btn_SalesReport.Click
+        ShowChild(New frm_salesreportmaker)
+    End Sub
+
+    Private Sub btn_SettingPrograme_Click(sender As Object, e As EventArgs) Handles btn_SettingPrograme.Click, إعداداتنقاطالبيعToolStripMenuItem.Click
+        ShowChild(New frm_ProgramSettings)
+    End Sub
+
+    Private Sub btn_UserInformation_Click(sender As Object, e As EventArgs) Handles btn_UserInformation.Click
+        ShowChild(New frm_User)
+    End Sub
+
+    Private Sub btn_Tranning_Click(sender As Object, e As EventArgs) Handles btn_Tranning.Click
+        Try
+            Dim MyUrl As String = "https://www.youtube.com/watch?v=TR9iMoAuZxw"
+            Process.Start(MyUrl)
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub Btn_Accounting_Click(sender As Object, e As EventArgs) Handles Btn_Accounting.Click
+        ShowChild(New AccountSetting)
+    End Sub
+
+    ''' <summary>The alert count shows or hides the grid of alerts that Load filled.</summary>
+    Private Sub Btn_Alerts_Click(sender As Object, e As EventArgs) Handles Btn_Alerts.Click
+        gv_data.Visible = Not gv_data.Visible
+        If gv_data.Visible Then gv_data.BringToFront()
+    End Sub
+
+    Private Sub Btn_Close_Click(sender As Object, e As EventArgs) Handles Btn_Close.Click
+        Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Records the sign-out as the sales screen does, and brings back the login window that Load's
+    ''' caller hid.
+    ''' </summary>
+    Private Sub MainForm_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        Try
+            POSBuissnes.UserInOut.AddUserInOut(My.Settings.UserId, Now.Date, Now.Date, Date.Now, 2)
+        Catch ex As Exception
+        End Try
+        frm_Login.Show()
+    End Sub
+
+    Private Sub BackupDataMenuItem_Click(sender As Object, e As EventArgs) Handles BackupDataMenuItem.Click
+        ShowChild(New frm_BackupRestore(True))
+    End Sub
+
+    Private Sub BeginCashToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BeginCashToolStripMenuItem.Click
+        ShowChild(New frm_BeginCash)
+    End Sub
+
+    Private Sub CashDrawar_Click(sender As Object, e As EventArgs) Handles CashDrawar.Click
+        ShowChild(New frm_UserCashDawaer)
+    End Sub
+
+    Private Sub EnterExpensesType_Click(sender As Object, e As EventArgs) Handles EnterExpensesType.Click
+        ShowChild(New frm_ExpensesType)
+    End Sub
+
+    Private Sub GiftVoucherMenuItem_Click(sender As Object, e As EventArgs) Handles GiftVoucherMenuItem.Click
+        ShowChild(New frm_Giftvoucher)
+    End Sub
+
+    Private Sub ToolStripCustomerAccunt_Click(sender As Object, e As EventArgs) Handles ToolStripCustomerAccunt.Click
+        ShowChild(New frm_customeraccount)
+    End Sub
+
+    Private Sub MovingQtyMenuItem_Click(sender As Object, e As EventArgs) Handles MovingQtyMenuItem.Click
+        ShowChild(New frm_MoveQuantity)
+    End Sub
+
+    Private Sub NetTaxReportToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NetTaxReportToolStripMenuItem.Click
+        ShowChild(New frm_TaxReport)
+    End Sub
+
+    Private Sub PrintBarcodeToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PrintBarcodeToolStripMenuItem.Click
+        ShowChild(New frm_PrintBarcode)
+    End Sub
+
+    Private Sub طباعةباركودالموادToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles طباعةباركودالموادToolStripMenuItem.Click
+        ShowChild(New frm_BarcodePrint)
+    End Sub
+
+    Private Sub SetupScreenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SetupScreenToolStripMenuItem.Click
+        ShowChild(New Frm_SetUpTools)
+    End Sub
+
+    Private Sub ToolStripMenuItemZIPCode_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItemZIPCode.Click
+        ShowChild(New frm_ZipCode(-1, -1))
+    End Sub
+
+    Private Sub ToolStripMenuItem_Rental_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem_Rental.Click
+        ShowChild(New frm_Rental)
+    End Sub
+
+    Private Sub TransferBranchsMenuItem_Click(sender As Object, e As EventArgs) Handles TransferBranchsMenuItem.Click
+        ShowChild(New Frm_TranBranch)
+    End Sub
+
+    Private Sub UpdateBranchsMenuItem_Click(sender As Object, e As EventArgs) Handles UpdateBranchsMenuItem.Click
+        ShowChild(New frm_BranchesUpdate)
+    End Sub
+
+    Private Sub مبيعاتالفروعToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles مبيعاتالفروعToolStripMenuItem1.Click
+        ShowChild(New frm_CashInBranches)
+    End Sub
+
+    Private Sub أعداداتالطاولاتToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles أعداداتالطاولاتToolStripMenuItem.Click
+        ShowChild(New frm_BilliardsTable)
+    End Sub
+
+    Private Sub مجموعــاتالطـاولاتToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles مجموعــاتالطـاولاتToolStripMenuItem.Click
+        ShowChild(New frm_GroupTableBilliards)
+    End Sub
+
+    Private Sub ادخالالاقساطToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ادخالالاقساطToolStripMenuItem.Click
+        ShowChild(New Frm_Premiums)
+    End Sub
+
+    Private Sub استيرادمناكسلToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles استيرادمناكسلToolStripMenuItem.Click
+        ShowChild(New Frm_ImportExcel)
+    End Sub
+
+    Private Sub اعداداتشاشاتالطلباتToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles اعداداتشاشاتالطلباتToolStripMenuItem.Click
+        ShowChild(New frm_ScreensSettings)
+    End Sub
+
+    Private Sub البيعToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles البيعToolStripMenuItem.Click
+        ShowChild(New NewRestMain)
+    End Sub
+
+    Private Sub التذكيراتToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles التذكيراتToolStripMenuItem.Click
+        ShowChild(New frm_Allert)
+    End Sub
+
+    Private Sub الضرائبToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles الضرائبToolStripMenuItem.Click
+        ShowChild(New frm_TaxInfo)
+    End Sub
+
+    Private Sub العميلToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles العميلToolStripMenuItem.Click
+        ShowChild(New frm_Contract)
+    End Sub
+
+    Private Sub مجموعةالعميلToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles مجموعةالعميلToolStripMenuItem.Click
+        ShowChild(New frm_ContractGroup)
+    End Sub
+
+    Private Sub المجموعاتالرئيسيةللموادToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles المجموعاتالرئيسيةللموادToolStripMenuItem.Click
+        ShowChild(New frm_MainCategory)
+    End Sub
+
+    Private Sub المجموعاتالفرعيةللموادToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles المجموعاتالفرعيةللموادToolStripMenuItem.Click
+        ShowChild(New frm_SubCategory)
+    End Sub
+
+    Private Sub مجموعاتتعملباللمسToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles مجموعاتتعملباللمسToolStripMenuItem.Click
+        ShowChild(New frm_ShortcutGroup)
+    End Sub
+
+    Private Sub الموادالبديلةToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles الموادالبديلةToolStripMenuItem.Click
+        ShowChild(New frm_AlternativeProducts)
+    End Sub
+
+    Private Sub الموادالملحقةToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles الموادالملحقةToolStripMenuItem.Click
+        ShowChild(New frm_RelatedMaterialOfProduct2)
+    End Sub
+
+    Private Sub بطاقاتالائتمانToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles بطاقاتالائتمانToolStripMenuItem.Click
+        ShowChild(New frm_SalesCard)
+    End Sub
+
+    Private Sub تسديدذمةعميلToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles تسديدذمةعميلToolStripMenuItem.Click
+        ShowChild(New frm_ReceiptVoucher)
+    End Sub
+
+    Private Sub كشفحسابعميلToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles كشفحسابعميلToolStripMenuItem.Click
+        ShowChild(New frm_CreditCustomer)
+    End Sub
+
+    Private Sub كسفحسابموردToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles كسفحسابموردToolStripMenuItem.Click
+        ShowChild(New frm_CreditSuplier)
+    End Sub
+
+    Private Sub تعريفالبنوكToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles تعريفالبنوكToolStripMenuItem.Click
+        ShowChild(New frm_Bank)
+    End Sub
+
+    Private Sub تعريفالفروعToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles تعريفالفروعToolStripMenuItem.Click
+        ShowChild(New frm_BankBranch)
+    End Sub
+
+    Private Sub تعريفالشركاتToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles تعريفالشركاتToolStripMenuItem.Click
+        ShowChild(New frm_Company)
+    End Sub
+
+    Private Sub تعريفالمحافظةToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles تعريفالمحافظةToolStripMenuItem.Click
+        ShowChild(New Frm_Cities)
+    End Sub
+
+    Private Sub تعريفالمناطقToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles تعريفالمناطقToolStripMenuItem.Click
+        ShowChild(New Frm_Region)
+    End Sub
+
+    Private Sub دفاترالشيكاتToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles دفاترالشيكاتToolStripMenuItem.Click
+        ShowChild(New frm_ChequeBook)
+    End Sub
+
+    Private Sub دوامالموظفينToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles دوامالموظفينToolStripMenuItem.Click
+        ShowChild(New Frm_Attendance)
+    End Sub
+
+    Private Sub صورالاعفاءالضريبيToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles صورالاعفاءالضريبيToolStripMenuItem.Click
+        ShowChild(New Frm_InvoiceFromTax)
+    End Sub
+
+    Private Sub فتحواغلاقنقطةToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles فتحواغلاقنقطةToolStripMenuItem.Click
+        ShowChild(New Frm_CloseCash)
+    End Sub
+
+    Private Sub مراسلةالعملاءToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles مراسلةالعملاءToolStripMenuItem.Click
+        ShowChild(New Frm_SMS)
+    End Sub
+
+    Private Sub مندوبينالمبيعاتToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles مندوبينالمبيعاتToolStripMenuItem.Click
+        ShowChild(New Frm_SalesManInfo)
+    End Sub
+End Class
