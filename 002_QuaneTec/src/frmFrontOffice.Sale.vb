@@ -361,7 +361,7 @@ Partial Public Class frmFrontOffice
     ''' <summary>
     ''' Prints the held order as a proforma.
     ''' </summary>
-    Private Sub btnPrintProfoma_Click(sender As Object, e As EventArgs)
+    Private Sub btnPrintProfoma_Click(sender As Object, e As EventArgs) Handles btn_PrintProfoma.Click
         If HoldNumber = -1 Then Exit Sub
         If PreSalesInvoice.InsertDataFromSlaveTableToPreInvoice(Hold_Table.Get_SlaveTableByHoldNo(HoldNumber)) Then
             PrintCrystalReport.PrintOrder_PriceWithoutTDSPre(LetterInTheHold, HoldNumber, CompanyIncludeTax, ifCustumerIsTaxFree, 0)
