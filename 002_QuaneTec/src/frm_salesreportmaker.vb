@@ -212,7 +212,7 @@ Partial Public Class frm_salesreportmaker
     Private Sub mtbEndDiscount_Leave(sender As Object, e As System.EventArgs)
     End Sub
 
-    Private Sub btnRefresh_Click(sender As Object, e As System.EventArgs)
+    Private Sub btnRefresh_Click(sender As Object, e As System.EventArgs) Handles btn_Refresh.Click
         FillExpenses()
         FillGV_AllMasterInvoice()
     End Sub
