@@ -1,0 +1,72 @@
+Imports POSBuissnes
+Partial Public Class frm_ProgramSettings
+    ''' <summary>
+    ''' Saves the sale screen's colours and sizes of the colours tab. Setting ID n is read back as
+    ''' arrSetting(n - 1), so each ID below is one past the index that fillDataSettings reads.
+    ''' </summary>
+    Private Sub btn_SaveSellScreen_Click(sender As Object, e As EventArgs) Handles btn_SaveSellScreen.Click
+        If cmdPoints.SelectedIndex = -1 Then Exit Sub
+        Dim point As String = cmdPoints.SelectedValue.ToString
+        Dim colors As New Dictionary(Of String, TextBox) From {
+            {"58", txtBackGruandColor1}, {"59", txtItemColor1}, {"60", txtItemColor2}, {"61", txtSelectionItemColor1},
+            {"62", txtSelectionItemColor2}, {"63", txtChangeColor}, {"64", txtBGColor3}, {"65", txtbackGroundColor2},
+            {"66", txtItemPriceColor2}, {"67", txtItemSelectionTextColor2}, {"68", txtbackGroundColor3}, {"69", txtForeColor3},
+            {"70", txtbackColor4}, {"71", txtforColor4}, {"72", txtbackColor5}, {"73", txtForeColor5}, {"74", txtBackColor6},
+            {"75", txtForeColor6}, {"76", txtbackColor7}, {"77", txtForeColor7}, {"78", txtbackgroundtext1},
+            {"79", txtbackgroundtext2}, {"80", txtSelectionColorText1}, {"81", txtselectionColorText2},
+            {"82", txtBGCSelectedItems}, {"94", txtItemDescColor2}}
+        For Each pair In colors
+            programsettings.SaveSetting(point, pair.Value.Text, pair.Key, DBNull.Value, CompID, LocalBranchNo)
+        Next
+        programsettings.SaveSetting(point, Num_LineSize.Value, "220", DBNull.Value, CompID, LocalBranchNo)
+        programsettings.SaveSetting(point, NumaricCustomerFontSize.Value, "240", DBNull.Value, CompID, LocalBranchNo)
+        programsettings.SaveSetting(point, HScrollBar1.Value, "258", DBNull.Value, CompID, LocalBranchNo)
+        programsettings.SaveSetting(point, HScrollBar2.Value, "259", DBNull.Value, CompID, LocalBranchNo)
+        programsettings.SaveSetting(point, HScrollBar3.Value, "260", DBNull.Value, CompID, LocalBranchNo)
+        Call New frm_Msg(ChangeMessages("UpdateSuccessfully"), False, 0).ShowDialog()
+    End Sub
+
+    ''' <summary>
+    ''' Saves the backup settings. The backup password is the Password of setting 100, whose
+    ''' status is kept as it was read.
+    ''' </summary>
+    Private Sub btn_BackupSettingsSave_Click(sender As Object, e As EventArgs) Handles btn_BackupSettingsSave.Click
+        If cmdPoints.SelectedIndex = -1 Then Exit Sub
+        Dim point As String = cmdPoints.SelectedValue.ToString
+        programsettings.SaveSetting(point, CB_MessageOnExit.Checked, "99", DBNull.Value, CompID, LocalBranchNo)
+        programsettings.SaveSetting(point, arrSetting(99), "100", txtBackupPassword.Text, CompID, LocalBranchNo)
+        programsettings.SaveSetting(point, txtBackupPath.Text, "101", DBNull.Value, CompID, LocalBranchNo)
+        programsettings.SaveSetting(point, CB_AutoBackup.Checked, "150", DBNull.Value, CompID, LocalBranchNo)
+        programsettings.SaveSetting(point, txtBackupPathAcc.Text, "221", DBNull.Value, CompID, LocalBranchNo)
+        Call New frm_Msg(ChangeMessages("UpdateSuccessfully"), False, 0).ShowDialog()
+    End Sub
+
+    ''' <summary>
+    ''' Saves the sale screen's discount-on-combo and change-price switches with their passwords
+    ''' (the Passwords of settings 104 and 106, whose status is kept) and the discount rate.
+    ''' </summary>
+    Private Sub btn_SaveSalesScreenSettings_Click(sender As Object, e As EventArgs) Handles btn_SaveSalesScreenSettings.Click
+        If cmdPoints.SelectedIndex = -1 Then Exit Sub
+        Dim point As String = cmdPoints.SelectedValue.ToString
+        programsettings.SaveSetting(point, CB_DiscountOnCombo.Checked, "103", DBNull.Value, CompID, LocalBranchNo)
+        programsettings.SaveSetting(point, arrSetting(103), "104", txtDiscountComboPass.Text, CompID, LocalBranchNo)
+        programsettings.SaveSetting(point, CB_ChangeSalePrice.Checked, "105", DBNull.Value, CompID, LocalBranchNo)
+        programsettings.SaveSetting(point, arrSetting(105), "106", txtChangeSalePricePass.Text, CompID, LocalBranchNo)
+        programsettings.SaveSetting(point, txtDiscountPer.Text, "107", DBNull.Value, CompID, LocalBranchNo)
+        Call New frm_Msg(ChangeMessages("UpdateSuccessfully"), False, 0).ShowDialog()
+    End Sub
+
+    Private Sub btn_SaveAccInteg_Click(sender As Object, e As EventArgs) Handles btn_SaveAccInteg.Click
+        programsettings.SaveAccountSetting(txtBoxAccount.Text, txtSalesAccount.Text, txtReturnSalesAccount.Text, txtTaxAccount.Text, txtPurchasesAccount.Text, txtReturnPurchasesAccount.Text)
+        Call New frm_Msg(ChangeMessages("UpdateSuccessfully"), False, 0).ShowDialog()
+    End Sub
+
+    Private Sub btn_UndoAccInteg_Click(sender As Object, e As EventArgs) Handles btn_UndoAccInteg.Click
+        FillAccountIntegration()
+    End Sub
+
+    ''' <summary>Each undo button reads the stored settings back into the form.</summary>
+    Private Sub btn_Undo_Click(sender As Object, e As EventArgs) Handles btn_UndoBackupSettings.Click, btn_UndoSalesScreenSettings.Click, btn_InventoryUndo.Click, btn_OrderCancel.Click
+        fillDataSettings()
+    End Sub
+End Class
