@@ -69,4 +69,49 @@ Partial Public Class frm_ProgramSettings
     Private Sub btn_Undo_Click(sender As Object, e As EventArgs) Handles btn_UndoBackupSettings.Click, btn_UndoSalesScreenSettings.Click, btn_InventoryUndo.Click, btn_OrderCancel.Click
         fillDataSettings()
     End Sub
+
+    ''' <summary>
+    ''' Saves one tab's settings as ID, value pairs (ID n is read back as arrSetting(n - 1)); the
+    ''' activity combos store 1 for their first entry, as fillDataSettings reads them.
+    ''' </summary>
+    Private Sub SaveTabSettings(ByVal values As Dictionary(Of String, Object))
+        If cmdPoints.SelectedIndex = -1 Then Exit Sub
+        For Each pair In values
+            programsettings.SaveSetting(cmdPoints.SelectedValue.ToString, pair.Value, pair.Key, DBNull.Value, CompID, LocalBranchNo)
+        Next
+        Call New frm_Msg(ChangeMessages("UpdateSuccessfully"), False, 0).ShowDialog()
+    End Sub
+
+    Private Sub btn_SaveDelivery_Click(sender As Object, e As EventArgs) Handles btn_SaveDelivery.Click
+        SaveTabSettings(New Dictionary(Of String, Object) From {
+            {"27", txtNumberOfCopies.Text}, {"28", If(cmdActivityDP.SelectedIndex = 0, 1, 0)}, {"29", cmdReportLanguageDP.SelectedIndex},
+            {"30", cmdPrinterNameDP.SelectedItem}, {"31", txtDeliveryValue.Text}, {"37", txtDeliveryCost.Text},
+            {"115", cb_CalculateDeliveryValueinSalesReport.Checked}, {"116", cb_CalculateDeliveryCostInSalesReport.Checked},
+            {"121", cmbDelvTaxPer.Text}, {"123", cmbDelvCostTaxPer.Text}})
+    End Sub
+
+    Private Sub btn_Savekitchen_Click(sender As Object, e As EventArgs) Handles btn_Savekitchen.Click
+        SaveTabSettings(New Dictionary(Of String, Object) From {
+            {"7", If(cmdActivityIP.SelectedIndex = 0, 1, 0)}, {"8", cmdPrinterNameIP.SelectedItem}, {"9", cmdReportLanguageIP.SelectedIndex},
+            {"44", cmdKitchenPrinterType.SelectedIndex}})
+    End Sub
+
+    Private Sub btn_Savewait_Click(sender As Object, e As EventArgs) Handles btn_Savewait.Click
+        SaveTabSettings(New Dictionary(Of String, Object) From {
+            {"10", If(cmdActivityHP.SelectedIndex = 0, 1, 0)}, {"11", cmdPrinterNameHP.SelectedItem}, {"12", cmdReportLanguageHP.SelectedIndex},
+            {"26", txtLetterOnHold.Text}, {"87", If(cmdPrintInternalReportOfHoldTable.SelectedIndex = 0, 1, 0)},
+            {"88", cmbOrderNumberingMethod.SelectedIndex}, {"156", cmbPrintInClose.SelectedIndex}, {"198", NudNoOfCopyForPinding.Value},
+            {"201", CB_AutoPending.Checked}, {"227", txt_NoVistors.Text}})
+    End Sub
+
+    Private Sub btn_SavePoint_Click(sender As Object, e As EventArgs) Handles btn_SavePoint.Click
+        SaveTabSettings(New Dictionary(Of String, Object) From {
+            {"138", CB_ActiveSalesPoints.Checked}, {"139", txtCurancyPointCount.Text}, {"140", txtPointValue.Text},
+            {"142", RB_FromItems.Checked}, {"143", RB_FromTotal.Checked}, {"208", txt_AllChangeCount.Text},
+            {"222", RB_ByQty.Checked}, {"262", CB_AutoPointCust.Checked}})
+    End Sub
+
+    Private Sub btn_InventorySave_Click(sender As Object, e As EventArgs) Handles btn_InventorySave.Click
+        SaveTabSettings(New Dictionary(Of String, Object) From {{"111", CB_HideCurrQtyAndDiff.Checked}})
+    End Sub
 End Class
