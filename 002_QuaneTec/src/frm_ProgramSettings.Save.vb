@@ -114,4 +114,59 @@ Partial Public Class frm_ProgramSettings
     Private Sub btn_InventorySave_Click(sender As Object, e As EventArgs) Handles btn_InventorySave.Click
         SaveTabSettings(New Dictionary(Of String, Object) From {{"111", CB_HideCurrQtyAndDiff.Checked}})
     End Sub
+
+    Private Sub btn_SaveDisplayScreen_Click(sender As Object, e As EventArgs) Handles btn_SaveDisplayScreen.Click
+        SaveTabSettings(New Dictionary(Of String, Object) From {
+            {"54", If(cmdDesplayScreenActivity.SelectedIndex = 0, 1, 0)}, {"55", txtXPosition.Text}, {"56", txtYPosition.Text},
+            {"85", If(cmbDisplayScreenCom.SelectedIndex = 0, 1, 0)}, {"86", txtDisplayComSize.Text}, {"93", cmbPriceOfSaleUnit.SelectedIndex},
+            {"97", cmbShowItemOfGroup.SelectedIndex}, {"124", cmbShowOrderSecreen.SelectedIndex}, {"125", txtOrderXPosition.Text},
+            {"126", txtOrderYPosition.Text}, {"206", Cmb_DisplayCom.Text}, {"224", Cmb_OrderInformationResolution.SelectedIndex},
+            {"234", Cmb_BalanceCom.Text}})
+    End Sub
+
+    ''' <summary>
+    ''' The receipt printer of the chosen price type: type 0 keeps activity, printer and language
+    ''' in IDs 1 to 3, type 1 in IDs 4 to 6.
+    ''' </summary>
+    Private Sub btn_OrderSave_Click(sender As Object, e As EventArgs) Handles btn_OrderSave.Click
+        Dim first As Integer = If(cmdTypeOfPriceRP.SelectedIndex = 1, 4, 1)
+        SaveTabSettings(New Dictionary(Of String, Object) From {
+            {CStr(first), If(cmdActivityRP.SelectedIndex = 0, 1, 0)}, {CStr(first + 1), cmdPrinterNameRP.SelectedItem},
+            {CStr(first + 2), cmdReportLanguageRP.SelectedIndex}, {"25", If(cmdPrintOnOrder.SelectedIndex = 0, 1, 0)},
+            {"158", cb_SplitCustomerOrder.Checked}, {"200", Num_MaxOrderNumber.Value}, {"204", cmdTypeOfPriceRP.SelectedIndex}})
+    End Sub
+
+    ''' <summary>
+    ''' The kitchen printer of the chosen price type: type 0 keeps activity, printer and language in
+    ''' IDs 13 to 15, type 1 keeps activity, language and printer in IDs 22 to 24.
+    ''' </summary>
+    Private Sub btn_SaveInvoice_Click(sender As Object, e As EventArgs) Handles btn_SaveInvoice.Click
+        Dim withTax As Boolean = cmdTypeOfPriceIP.SelectedIndex <> 1
+        SaveTabSettings(New Dictionary(Of String, Object) From {
+            {If(withTax, "13", "22"), If(cmdActivityKP.SelectedIndex = 0, 1, 0)}, {If(withTax, "14", "24"), cmdPrinterNameKP.SelectedItem},
+            {If(withTax, "15", "23"), cmdReportLanguageKP.SelectedIndex}, {"46", If(cmbTypeOfInvoiceLastPrint.SelectedIndex = 0, 1, 0)},
+            {"47", cmbLanguafeOfInvoiceLastPrint.SelectedIndex}, {"98", cmdShoTaxButton.SelectedIndex}, {"114", nudValidDate.Value},
+            {"122", cmbFlavoreTaxPer.Text}, {"127", cmbA4Print.SelectedIndex}, {"128", cmbA4PrinterName.Text},
+            {"130", nudReturnPairod.Value}, {"131", cb_ReturnFromInvoice.Checked}, {"132", nudNoOfCopy.Value},
+            {"157", cmbPerformaInvoiceType.SelectedIndex}, {"166", txtTakeAwayBtn.Text}, {"167", txtDeliveryBtn.Text},
+            {"168", nudNoOfCopy2.Value}, {"170", cb_ReturnInvoiceByCasheir.Checked}, {"193", txtPrintInvoiceValue.Text},
+            {"199", CB_ViewSaleForAllPoints.Checked}, {"202", nudCountDaysPrint.Value}, {"203", cb_PrintReturn.Checked},
+            {"230", cmbPrinterCheckName.Text}})
+    End Sub
+
+    ''' <summary>Shows the receipt printer stored for the chosen price type (as fillDataSettings does).</summary>
+    Private Sub cmdTypeOfPriceRP_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles cmdTypeOfPriceRP.SelectionChangeCommitted
+        Dim first As Integer = If(cmdTypeOfPriceRP.SelectedIndex = 1, 3, 0)
+        cmdActivityRP.SelectedIndex = If(Val(arrSetting(first)) = 1, 0, 1)
+        cmdPrinterNameRP.SelectedItem = arrSetting(first + 1).ToString
+        cmdReportLanguageRP.SelectedIndex = If(Val(arrSetting(first + 2)) = 1, 1, 0)
+    End Sub
+
+    ''' <summary>Shows the kitchen printer stored for the chosen price type (as fillDataSettings does).</summary>
+    Private Sub cmdTypeOfPriceIP_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles cmdTypeOfPriceIP.SelectionChangeCommitted
+        Dim withTax As Boolean = cmdTypeOfPriceIP.SelectedIndex <> 1
+        cmdActivityKP.SelectedIndex = If(Val(arrSetting(If(withTax, 12, 21))) = 1, 0, 1)
+        cmdReportLanguageKP.SelectedIndex = If(Val(arrSetting(If(withTax, 14, 22))) = 1, 1, 0)
+        cmdPrinterNameKP.SelectedItem = arrSetting(If(withTax, 13, 23)).ToString
+    End Sub
 End Class
