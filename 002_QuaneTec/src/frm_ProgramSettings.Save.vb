@@ -169,4 +169,23 @@ Partial Public Class frm_ProgramSettings
         cmdReportLanguageKP.SelectedIndex = If(Val(arrSetting(If(withTax, 14, 22))) = 1, 1, 0)
         cmdPrinterNameKP.SelectedItem = arrSetting(If(withTax, 13, 23)).ToString
     End Sub
+
+    ''' <summary>
+    ''' The label's print flags are stored as "T" or "F" (the first entry of each combo is "T"); the
+    ''' label printer type takes IDs 50 (type 0) and 51 (type 1), its name ID 53 or 52.
+    ''' </summary>
+    Private Sub btn_SaveBarcode_Click(sender As Object, e As EventArgs) Handles btn_SaveBarcode.Click
+        Dim flag = Function(cmb As ComboBox) If(cmb.SelectedIndex = 0, "T", "F")
+        SaveTabSettings(New Dictionary(Of String, Object) From {
+            {"38", flag(cmdCompanyName)}, {"39", flag(cmdBarcode)}, {"40", flag(cmdCode)}, {"41", flag(cmdPhoneNo)},
+            {"42", flag(cmdNote)}, {"43", flag(cmdSaveOnPrint)}, {"48", flag(cmdPrice)}, {"49", flag(cmdPName)},
+            {"50", If(cmdPrinterType.SelectedIndex = 0, "T", "F")}, {"51", If(cmdPrinterType.SelectedIndex = 1, "T", "F")},
+            {If(cmdPrinterType.SelectedIndex = 0, "53", "52"), cmdPrinterName.SelectedItem},
+            {"110", cmbPrintShilfTagType.SelectedIndex}, {"169", cmdTagPrinterName.SelectedItem}})
+    End Sub
+
+    ''' <summary>Shows the label printer stored for the chosen printer type (as fillDataSettings does).</summary>
+    Private Sub cmdPrinterType_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles cmdPrinterType.SelectionChangeCommitted
+        cmdPrinterName.SelectedItem = arrSetting(If(cmdPrinterType.SelectedIndex = 0, 52, 51)).ToString
+    End Sub
 End Class
