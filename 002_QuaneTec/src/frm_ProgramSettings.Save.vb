@@ -188,4 +188,9 @@ Partial Public Class frm_ProgramSettings
     Private Sub cmdPrinterType_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles cmdPrinterType.SelectionChangeCommitted
         cmdPrinterName.SelectedItem = arrSetting(If(cmdPrinterType.SelectedIndex = 0, 52, 51)).ToString
     End Sub
+
+    ''' <summary>The settings are kept per point, so choosing another point reads its settings.</summary>
+    Private Sub cmdPoints_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles cmdPoints.SelectionChangeCommitted
+        fillDataSettings()
+    End Sub
 End Class
