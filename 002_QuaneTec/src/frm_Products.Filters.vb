@@ -7,9 +7,12 @@ Partial Public Class frm_Products
         CB_Categories_CheckedChanged(sender, e)
     End Sub
 
-    ''' <summary>The stock count follows the chosen sub-category and store.</summary>
+    ''' <summary>
+    ''' The listing of all materials follows the chosen sub-category and store; a count typed in by
+    ''' hand is left as it is.
+    ''' </summary>
     Private Sub ComCategories_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComCategories.SelectedIndexChanged, cmbAllStores.SelectionChangeCommitted
-        FillItem()
+        If CB_Inventoryofallmaterials.Checked Then FillItem()
     End Sub
 
     Private Sub txtp_Price2_GotFocus(sender As Object, e As EventArgs) Handles txtp_Price2.GotFocus
