@@ -28,4 +28,32 @@ Partial Public Class frm_Products
             oskProcess = Process.Start("osk")
         End If
     End Sub
+
+    ''' <summary>
+    ''' An edited cost row goes to ChangedDT, the list that btn_SaveChange saves; a later edit of the
+    ''' same item replaces its earlier entry.
+    ''' </summary>
+    Private Sub gvCostProduct_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles gvCostProduct.CellEndEdit
+        Dim row As DataGridViewRow = gvCostProduct.Rows(e.RowIndex)
+        Dim barcode As String = row.Cells("Col_CostBarcode").Value.ToString
+        For i As Integer = ChangedDT.Rows.Count - 1 To 0 Step -1
+            If ChangedDT.Rows(i)("Barcode").ToString = barcode Then ChangedDT.Rows.RemoveAt(i)
+        Next
+        ChangedDT.Rows.Add(barcode, row.Cells("Col_PCost").Value, row.Cells("Col_PriceSale1").Value, row.Cells("Col_TaxPer").Value,
+                           row.Cells("Col_CurrentQnty").Value, row.Cells("P_ID").Value, row.Cells("Col_PADesc").Value,
+                           row.Cells("Col_ValidPeriod1").Value, row.Cells("Col_PriceSale2").Value)
+    End Sub
+
+    ''' <summary>
+    ''' Saves the stock count: each counted item's actual quantity becomes its quantity in the chosen
+    ''' store, at its cost.
+    ''' </summary>
+    Private Sub Btn_Save_Click(sender As Object, e As EventArgs) Handles Btn_Save.Click
+        For Each row As DataGridViewRow In gvInventoryProduct.Rows
+            If row.IsNewRow OrElse row.Cells("Col_ActualQuantity").Value Is Nothing OrElse IsDBNull(row.Cells("Col_ActualQuantity").Value) Then Continue For
+            Product.UpdateCurrentQuantityProduct(row.Cells("Col_Barcod").Value.ToString, Val(row.Cells("Col_ActualQuantity").Value.ToString),
+                                                 cmbAllStores.SelectedValue, Val(row.Cells("Col_Cost").Value.ToString), CompID, cmbBranches.SelectedValue)
+        Next
+        Call New frm_Msg(SharedFunction.ChangeMessages("UpdateSuccessfully"), False, 0).ShowDialog()
+    End Sub
 End Class
