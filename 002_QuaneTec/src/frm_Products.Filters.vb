@@ -56,4 +56,33 @@ Partial Public Class frm_Products
         Next
         Call New frm_Msg(SharedFunction.ChangeMessages("UpdateSuccessfully"), False, 0).ShowDialog()
     End Sub
+
+    ''' <summary>
+    ''' Saves as the Save button does, with the same checks, but leaves the form open for the next
+    ''' item (AddNewRecord and UpdateRecord without their Save-button flag).
+    ''' </summary>
+    Private Sub btn_SaveNext_Click(sender As Object, e As EventArgs) Handles btn_SaveNext.Click
+        If IsPurchases Then PurBarcode = txtP_Barcode.Text
+        If Val(txtCost.Text) > Val(txtp_Price1.Text) Then
+            Call New frm_Msg(ChangeMessages("Costgratherthansaleprice"), False, 0).ShowDialog()
+            txtCost.Text = "0"
+            txtCost.Focus()
+            Exit Sub
+        End If
+        If checkValid() = False Then Exit Sub
+        If CaptureType > 0 Then SaveImageFile()
+        If Opr = 1 Then
+            If CheckBarcode() Then AddNewRecord()
+        ElseIf Opr = 2 Then
+            If NoDaysReminder = False Then
+                Dim objfrm As New frm_Payment(-1)
+                objfrm.ShowDialog()
+                If objfrm.V_ActvationType = -1 Then Exit Sub
+                ActvateMass(objfrm.V_ActvationType)
+            End If
+            UpdateRecord()
+        End If
+        CB_SortByID.Checked = True
+        AddBarcode_Arr = New ArrayList
+    End Sub
 End Class
