@@ -67,15 +67,15 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' Records the sign-out as the sales screen does, and brings back the login window that Load's
-    ''' caller hid.
+    ''' Records the sign-out as the sales screen does and, when the user closes the window, brings
+    ''' back the login window that hid itself when it opened this one.
     ''' </summary>
     Private Sub MainForm_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Try
             POSBuissnes.UserInOut.AddUserInOut(My.Settings.UserId, Now.Date, Now.Date, Date.Now, 2)
         Catch ex As Exception
         End Try
-        frm_Login.Show()
+        If e.CloseReason = CloseReason.UserClosing Then frm_Login.Show()
     End Sub
 
     Private Sub BackupDataMenuItem_Click(sender As Object, e As EventArgs) Handles BackupDataMenuItem.Click
