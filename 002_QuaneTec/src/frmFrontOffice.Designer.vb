@@ -347,15 +347,15 @@ Partial Class frmFrontOffice
         Me.FlowLayoutPanel1.Controls.Add(Me.btn_HoldCallCenter)
         Me.FlowLayoutPanel1.Controls.Add(Me.btnLastCall)
         Me.FlowLayoutPanel1.Controls.Add(Me.btn_KeyBoard1)
-        Me.GroupBox1.Controls.Add(Me.btn_Siven)
-        Me.GroupBox1.Controls.Add(Me.btn_Eight)
-        Me.GroupBox1.Controls.Add(Me.btn_Nine)
-        Me.GroupBox1.Controls.Add(Me.btn_Four)
-        Me.GroupBox1.Controls.Add(Me.btn_Five)
-        Me.GroupBox1.Controls.Add(Me.btn_Six)
         Me.GroupBox1.Controls.Add(Me.btn_One)
         Me.GroupBox1.Controls.Add(Me.btn_Two)
         Me.GroupBox1.Controls.Add(Me.btn_Three)
+        Me.GroupBox1.Controls.Add(Me.btn_Four)
+        Me.GroupBox1.Controls.Add(Me.btn_Five)
+        Me.GroupBox1.Controls.Add(Me.btn_Six)
+        Me.GroupBox1.Controls.Add(Me.btn_Siven)
+        Me.GroupBox1.Controls.Add(Me.btn_Eight)
+        Me.GroupBox1.Controls.Add(Me.btn_Nine)
         Me.GroupBox1.Controls.Add(Me.btn_Zero)
         Me.GroupBox1.Controls.Add(Me.btn_Half)
         Me.GroupBox1.Controls.Add(Me.btn_Quarter)
@@ -369,7 +369,8 @@ Partial Class frmFrontOffice
         Me.Panel6.AutoScroll = True
         Me.itemOfGroupPNL.AutoScroll = True
         Me.groupItemPNL.AutoScroll = True
-        Me.GroupBox1.Width = 160
+        Me.GroupBox1.Width = 262
+        Me.FlowLayoutPanel1.AutoScroll = True
         Me.mnsCash.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tmsPayment, Me.ToolStripMenuItem1, Me.ToolStripMenuItem2, Me.ToolStripMenuItem3, Me.ToolStripMenuItem4})
         Me.tmsPayment.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tmsCash, Me.tmsChange, Me.tmsVisa, Me.tmsCheque, Me.tmsGift, Me.tmsCredit})
         Me.tmsVisa.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tmsVisaCard, Me.tmsMaster})
@@ -467,80 +468,80 @@ Partial Class frmFrontOffice
         '
         'btn_Two
         '
-        Me.btn_Two.Location = New System.Drawing.Point(58, 98)
-        Me.btn_Two.Size = New System.Drawing.Size(46, 36)
+        Me.btn_Two.Location = New System.Drawing.Point(56, 16)
+        Me.btn_Two.Size = New System.Drawing.Size(48, 32)
         Me.btn_Two.Text = "Two"
         Me.btn_Two.UseVisualStyleBackColor = True
         Me.btn_Two.Name = "btn_Two"
         '
         'btn_Five
         '
-        Me.btn_Five.Location = New System.Drawing.Point(58, 58)
-        Me.btn_Five.Size = New System.Drawing.Size(46, 36)
+        Me.btn_Five.Location = New System.Drawing.Point(206, 16)
+        Me.btn_Five.Size = New System.Drawing.Size(48, 32)
         Me.btn_Five.Text = "Five"
         Me.btn_Five.UseVisualStyleBackColor = True
         Me.btn_Five.Name = "btn_Five"
         '
         'btn_Zero
         '
-        Me.btn_Zero.Location = New System.Drawing.Point(8, 138)
-        Me.btn_Zero.Size = New System.Drawing.Size(46, 36)
+        Me.btn_Zero.Location = New System.Drawing.Point(206, 50)
+        Me.btn_Zero.Size = New System.Drawing.Size(48, 32)
         Me.btn_Zero.Text = "Zero"
         Me.btn_Zero.UseVisualStyleBackColor = True
         Me.btn_Zero.Name = "btn_Zero"
         '
         'btn_Four
         '
-        Me.btn_Four.Location = New System.Drawing.Point(8, 58)
-        Me.btn_Four.Size = New System.Drawing.Size(46, 36)
+        Me.btn_Four.Location = New System.Drawing.Point(156, 16)
+        Me.btn_Four.Size = New System.Drawing.Size(48, 32)
         Me.btn_Four.Text = "Four"
         Me.btn_Four.UseVisualStyleBackColor = True
         Me.btn_Four.Name = "btn_Four"
         '
         'btn_One
         '
-        Me.btn_One.Location = New System.Drawing.Point(8, 98)
-        Me.btn_One.Size = New System.Drawing.Size(46, 36)
+        Me.btn_One.Location = New System.Drawing.Point(6, 16)
+        Me.btn_One.Size = New System.Drawing.Size(48, 32)
         Me.btn_One.Text = "One"
         Me.btn_One.UseVisualStyleBackColor = True
         Me.btn_One.Name = "btn_One"
         '
         'btn_Three
         '
-        Me.btn_Three.Location = New System.Drawing.Point(108, 98)
-        Me.btn_Three.Size = New System.Drawing.Size(46, 36)
+        Me.btn_Three.Location = New System.Drawing.Point(106, 16)
+        Me.btn_Three.Size = New System.Drawing.Size(48, 32)
         Me.btn_Three.Text = "Three"
         Me.btn_Three.UseVisualStyleBackColor = True
         Me.btn_Three.Name = "btn_Three"
         '
         'btn_Eight
         '
-        Me.btn_Eight.Location = New System.Drawing.Point(58, 18)
-        Me.btn_Eight.Size = New System.Drawing.Size(46, 36)
+        Me.btn_Eight.Location = New System.Drawing.Point(106, 50)
+        Me.btn_Eight.Size = New System.Drawing.Size(48, 32)
         Me.btn_Eight.Text = "Eight"
         Me.btn_Eight.UseVisualStyleBackColor = True
         Me.btn_Eight.Name = "btn_Eight"
         '
         'btn_Nine
         '
-        Me.btn_Nine.Location = New System.Drawing.Point(108, 18)
-        Me.btn_Nine.Size = New System.Drawing.Size(46, 36)
+        Me.btn_Nine.Location = New System.Drawing.Point(156, 50)
+        Me.btn_Nine.Size = New System.Drawing.Size(48, 32)
         Me.btn_Nine.Text = "Nine"
         Me.btn_Nine.UseVisualStyleBackColor = True
         Me.btn_Nine.Name = "btn_Nine"
         '
         'btn_Siven
         '
-        Me.btn_Siven.Location = New System.Drawing.Point(8, 18)
-        Me.btn_Siven.Size = New System.Drawing.Size(46, 36)
+        Me.btn_Siven.Location = New System.Drawing.Point(56, 50)
+        Me.btn_Siven.Size = New System.Drawing.Size(48, 32)
         Me.btn_Siven.Text = "Siven"
         Me.btn_Siven.UseVisualStyleBackColor = True
         Me.btn_Siven.Name = "btn_Siven"
         '
         'btn_Six
         '
-        Me.btn_Six.Location = New System.Drawing.Point(108, 58)
-        Me.btn_Six.Size = New System.Drawing.Size(46, 36)
+        Me.btn_Six.Location = New System.Drawing.Point(6, 50)
+        Me.btn_Six.Size = New System.Drawing.Size(48, 32)
         Me.btn_Six.Text = "Six"
         Me.btn_Six.UseVisualStyleBackColor = True
         Me.btn_Six.Name = "btn_Six"
@@ -554,24 +555,24 @@ Partial Class frmFrontOffice
         '
         'btn_Quarter
         '
-        Me.btn_Quarter.Location = New System.Drawing.Point(108, 138)
-        Me.btn_Quarter.Size = New System.Drawing.Size(46, 36)
+        Me.btn_Quarter.Location = New System.Drawing.Point(56, 84)
+        Me.btn_Quarter.Size = New System.Drawing.Size(48, 32)
         Me.btn_Quarter.Text = "Quarter"
         Me.btn_Quarter.UseVisualStyleBackColor = True
         Me.btn_Quarter.Name = "btn_Quarter"
         '
         'btn_HalfQuarter
         '
-        Me.btn_HalfQuarter.Location = New System.Drawing.Point(8, 178)
-        Me.btn_HalfQuarter.Size = New System.Drawing.Size(46, 36)
+        Me.btn_HalfQuarter.Location = New System.Drawing.Point(106, 84)
+        Me.btn_HalfQuarter.Size = New System.Drawing.Size(48, 32)
         Me.btn_HalfQuarter.Text = "HalfQuarter"
         Me.btn_HalfQuarter.UseVisualStyleBackColor = True
         Me.btn_HalfQuarter.Name = "btn_HalfQuarter"
         '
         'btn_Half
         '
-        Me.btn_Half.Location = New System.Drawing.Point(58, 138)
-        Me.btn_Half.Size = New System.Drawing.Size(46, 36)
+        Me.btn_Half.Location = New System.Drawing.Point(6, 84)
+        Me.btn_Half.Size = New System.Drawing.Size(48, 32)
         Me.btn_Half.Text = "Half"
         Me.btn_Half.UseVisualStyleBackColor = True
         Me.btn_Half.Name = "btn_Half"
@@ -621,8 +622,8 @@ Partial Class frmFrontOffice
         '
         'btn_DeleteAll
         '
-        Me.btn_DeleteAll.Location = New System.Drawing.Point(58, 178)
-        Me.btn_DeleteAll.Size = New System.Drawing.Size(46, 36)
+        Me.btn_DeleteAll.Location = New System.Drawing.Point(156, 84)
+        Me.btn_DeleteAll.Size = New System.Drawing.Size(48, 32)
         Me.btn_DeleteAll.Text = "DeleteAll"
         Me.btn_DeleteAll.UseVisualStyleBackColor = True
         Me.btn_DeleteAll.Name = "btn_DeleteAll"
@@ -848,8 +849,8 @@ Partial Class frmFrontOffice
         '
         'btn_Back
         '
-        Me.btn_Back.Location = New System.Drawing.Point(108, 178)
-        Me.btn_Back.Size = New System.Drawing.Size(46, 36)
+        Me.btn_Back.Location = New System.Drawing.Point(206, 84)
+        Me.btn_Back.Size = New System.Drawing.Size(48, 32)
         Me.btn_Back.Text = "Back"
         Me.btn_Back.UseVisualStyleBackColor = True
         Me.btn_Back.Name = "btn_Back"
@@ -1114,14 +1115,14 @@ Partial Class frmFrontOffice
         '
         'Column3
         '
-        Me.Column3.HeaderText = "Column3"
+        Me.Column3.HeaderText = ""
         Me.Column3.Name = "Column3"
         Me.Column3.ReadOnly = True
         '
         'Col_Column1
         '
         Me.Col_Column1.DataPropertyName = "ItemName"
-        Me.Col_Column1.HeaderText = "Column1"
+        Me.Col_Column1.HeaderText = "Item"
         Me.Col_Column1.Name = "Col_Column1"
         Me.Col_Column1.ReadOnly = True
         Me.Col_Column1.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
@@ -1129,7 +1130,7 @@ Partial Class frmFrontOffice
         'Col_Column2
         '
         Me.Col_Column2.DataPropertyName = "SalePrice"
-        Me.Col_Column2.HeaderText = "Column2"
+        Me.Col_Column2.HeaderText = "Price"
         Me.Col_Column2.Name = "Col_Column2"
         Me.Col_Column2.ReadOnly = True
         Me.Col_Column2.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
@@ -1137,7 +1138,7 @@ Partial Class frmFrontOffice
         'Col_UnitPriceWithTDS
         '
         Me.Col_UnitPriceWithTDS.DataPropertyName = "UnitPriceWithTDS"
-        Me.Col_UnitPriceWithTDS.HeaderText = "UnitPriceWithTDS"
+        Me.Col_UnitPriceWithTDS.HeaderText = "Price"
         Me.Col_UnitPriceWithTDS.Name = "Col_UnitPriceWithTDS"
         Me.Col_UnitPriceWithTDS.ReadOnly = True
         Me.Col_UnitPriceWithTDS.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
@@ -1154,7 +1155,7 @@ Partial Class frmFrontOffice
         'Col_Column4
         '
         Me.Col_Column4.DataPropertyName = "TotalPrice"
-        Me.Col_Column4.HeaderText = "Column4"
+        Me.Col_Column4.HeaderText = "Total"
         Me.Col_Column4.Name = "Col_Column4"
         Me.Col_Column4.ReadOnly = True
         Me.Col_Column4.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
