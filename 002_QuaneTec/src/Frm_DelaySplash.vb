@@ -98,7 +98,7 @@ Public Class Frm_DelaySplash
 
     End Sub
 
-    Private Sub ok_TextChanged(sender As Object, e As EventArgs)
+    Private Sub ok_TextChanged(sender As Object, e As EventArgs) Handles ok.TextChanged
 
     End Sub
 

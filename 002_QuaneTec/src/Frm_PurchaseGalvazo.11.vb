@@ -400,7 +400,7 @@ Partial Public Class Frm_PurchaseGalvazo
         Return Issaved
 
     End Function
-    Private Sub cmbTransType_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub cmbTransType_KeyDown(sender As Object, e As KeyEventArgs) Handles cmbTransType.KeyDown
         If e.KeyCode = Keys.Enter Then
             cmbBranches.Focus()
         End If
@@ -416,7 +416,7 @@ Partial Public Class Frm_PurchaseGalvazo
     ''' Opens the extra-cost dialog. The spread button is re-enabled so the new costs can be applied
     ''' once.
     ''' </summary>
-    Private Sub Btn_OutPurchase_Click(sender As Object, e As EventArgs)
+    Private Sub Btn_OutPurchase_Click(sender As Object, e As EventArgs) Handles Btn_OutPurchase.Click
         btn_ShareExpenses.Enabled = True
         ' SumTotal is cleared first, so a cancelled dialog leaves a total of 0. Spreading 0 leaves
         ' prices unchanged, while cmdSortedBy keeps its earlier value.
@@ -435,7 +435,7 @@ Partial Public Class Frm_PurchaseGalvazo
     ''' <summary>
     ''' The button is disabled after one spread, so the same costs are not added to prices twice.
     ''' </summary>
-    Private Sub btn_ShareExpenses_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btn_ShareExpenses_Click(sender As System.Object, e As System.EventArgs) Handles btn_ShareExpenses.Click
         RecaCost(SumTotal, cmdSortedBy)
         btn_ShareExpenses.Enabled = False
     End Sub
@@ -495,11 +495,11 @@ Partial Public Class Frm_PurchaseGalvazo
         Btn_UpdateItem.Visible = False
     End Sub
 
-    Private Sub cmdReceivedStore_SelectedIndexChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub cmdReceivedStore_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cmdReceivedStore.SelectedIndexChanged
         ReceivedStore = cmdReceivedStore.SelectedValue
     End Sub
 
-    Private Sub TxtSupplier_KeyUp(sender As Object, e As KeyEventArgs)
+    Private Sub TxtSupplier_KeyUp(sender As Object, e As KeyEventArgs) Handles TxtSupplier.KeyUp
         ' Any key other than Shift, Alt or Enter reruns the supplier lookup on the typed name.
         ' Enter moves focus to the supplier list.
         If Not e.KeyCode = Keys.Shift And Not e.KeyCode = Keys.ShiftKey And Not e.KeyCode = Keys.Menu And Not e.KeyCode = Keys.Enter Or IsNothing(TxtSupplier) Then
@@ -516,12 +516,12 @@ Partial Public Class Frm_PurchaseGalvazo
         End If
     End Sub
 
-    Private Sub But_Search_Click(sender As Object, e As EventArgs)
+    Private Sub But_Search_Click(sender As Object, e As EventArgs) Handles But_Search.Click
         TxtSupplier.Focus()
         TxtSupplier.Text = Nothing
     End Sub
 
-    Private Sub TxtSupplier_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TxtSupplier_TextChanged(sender As Object, e As EventArgs) Handles TxtSupplier.TextChanged
 
     End Sub
 
@@ -529,7 +529,7 @@ Partial Public Class Frm_PurchaseGalvazo
     ''' Each tick steps to the next invoice number, loads it and recalculates totals. Stepping stops
     ''' on the first tick after TimerIsDone is True.
     ''' </summary>
-    Private Sub Timer1_Tick(sender As Object, e As EventArgs)
+    Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
 
         ' Exceptions are swallowed so that one invoice failing to load does not stop the stepping.
         ' The next tick moves on to the next number.
@@ -554,7 +554,7 @@ Partial Public Class Frm_PurchaseGalvazo
     ''' <summary>
     ''' Starting the timer does not reset Timerinv or TimerIsDone.
     ''' </summary>
-    Private Sub Btn_Timer_Click(sender As Object, e As EventArgs)
+    Private Sub Btn_Timer_Click(sender As Object, e As EventArgs) Handles Btn_Timer.Click
         Timer1.Start()
     End Sub
 

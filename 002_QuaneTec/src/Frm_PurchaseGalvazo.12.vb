@@ -19,7 +19,7 @@ Partial Public Class Frm_PurchaseGalvazo
 
 #Region "Key shortcut"
 
-    Private Sub btn_Save_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub btn_Save_KeyDown(sender As Object, e As KeyEventArgs) Handles btn_Save.KeyDown
         ' Backspace clears the whole collected text, not one character, so a mistyped sequence has
         ' to be started again.
         If e.KeyCode = Keys.Back Then
@@ -159,7 +159,7 @@ Partial Public Class Frm_PurchaseGalvazo
 
 #End Region
 
-    Private Sub tbBarCode_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub tbBarCode_KeyPress(sender As Object, e As KeyPressEventArgs) Handles tbBarCode.KeyPress
 
         If e.KeyChar = "+" Or e.KeyChar = "-" Or e.KeyChar = "/" Then
             ' Setting KeyChar to ChrW(0) drops the key, so these three symbols never reach the
@@ -168,7 +168,7 @@ Partial Public Class Frm_PurchaseGalvazo
         End If
     End Sub
 
-    Private Sub cmbSuppliersNames_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cmbSuppliersNames_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbSuppliersNames.SelectedIndexChanged
 
 
     End Sub
@@ -187,7 +187,7 @@ Partial Public Class Frm_PurchaseGalvazo
 
     End Sub
 
-    Private Sub btn_KeyBoard1_Click(sender As Object, e As EventArgs)
+    Private Sub btn_KeyBoard1_Click(sender As Object, e As EventArgs) Handles btn_KeyBoard1.Click
         ' If oskProcess is nothing or already exited..
         If oskProcess Is Nothing OrElse oskProcess.HasExited Then
             ' make sure it is closed

@@ -225,7 +225,7 @@ Partial Public Class Frm_PurchaseGalvazo
         txtTransNo.Text = Val(POSBuissnes.Purchase.GetMaxPurchaseNo()) + 1
     End Sub
 
-    Private Sub timerDate_Tick(sender As Object, e As EventArgs)
+    Private Sub timerDate_Tick(sender As Object, e As EventArgs) Handles timerDate.Tick
         lbl_Day.Text = Date.Now.Date
 
         lbl_DayName.Text = Date.Now.DayOfWeek.ToString()

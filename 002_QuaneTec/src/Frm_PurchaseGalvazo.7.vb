@@ -1,7 +1,7 @@
 Partial Public Class Frm_PurchaseGalvazo
     Inherits System.Windows.Forms.Form
 
-    Private Sub cmbSuppliersNames_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub cmbSuppliersNames_KeyDown(sender As Object, e As KeyEventArgs) Handles cmbSuppliersNames.KeyDown
         ' Key code 13 is Enter. Any other key clears the due date and resets the day count to 1.
         If e.KeyCode = 13 Then
             Dim DT As DataTable = POSBuissnes.Supplier.GetSupplierInformations_ByID(cmbSuppliersNames.SelectedValue).Tables(0)

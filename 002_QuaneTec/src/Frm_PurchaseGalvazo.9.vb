@@ -4,7 +4,7 @@ Imports System.ComponentModel
 Partial Public Class Frm_PurchaseGalvazo
     Inherits System.Windows.Forms.Form
 
-    Private Sub tbBarCode_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub tbBarCode_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles tbBarCode.Validating
         ' Runs only while no item is loaded, so validating again after a row or lookup has filled
         ' the fields does not reload them. Grid rows are compared by trimmed barcode, and the
         ' first match wins.

@@ -454,12 +454,12 @@ Partial Public Class frmFrontOffice
         End If
     End Sub
 
-    Private Sub mnsCash_ItemClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs)
+    Private Sub mnsCash_ItemClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles mnsCash.ItemClicked
         ' Returns focus to the barcode box so the next scan lands there.
         tbBarCode.Focus()
     End Sub
 
-    Private Sub TableLayoutPanel1_Click(sender As Object, e As EventArgs)
+    Private Sub TableLayoutPanel1_Click(sender As Object, e As EventArgs) Handles TableLayoutPanel1.Click
         tbBarCode.Focus()
     End Sub
 

@@ -246,7 +246,7 @@ Loop1:
         Debug.Print(lblSubTotal.Text & " " & lblTAXTOTAL.Text & " " & lblDISCUNTTOTAL.Text, btn_Total.Text)
     End Sub
 
-    Private Sub lblDISCUNTTOTAL_TextChanged(sender As Object, e As EventArgs)
+    Private Sub lblDISCUNTTOTAL_TextChanged(sender As Object, e As EventArgs) Handles lblDISCUNTTOTAL.TextChanged
 
         If lblDISCUNTTOTAL.Text.EndsWith(MainCurrency) Then
         Else
@@ -257,7 +257,7 @@ Loop1:
         tbBarCode.Focus()
     End Sub
 
-    Private Sub lblSubTotal_TextChanged(sender As Object, e As EventArgs)
+    Private Sub lblSubTotal_TextChanged(sender As Object, e As EventArgs) Handles lblSubTotal.TextChanged
         If InterfaceLanguage = InterfaceEnglish Then
             ' The total is the subtotal minus the number in the discount label. The currency text
             ' is stripped first, because Val stops at the first non-numeric character. For
@@ -270,7 +270,7 @@ Loop1:
         End If
         tbBarCode.Focus()
     End Sub
-    Private Sub Button8_Click(sender As Object, e As EventArgs)
+    Private Sub Button8_Click(sender As Object, e As EventArgs) Handles Button8.Click
         tbBarCode.Focus()
     End Sub
 

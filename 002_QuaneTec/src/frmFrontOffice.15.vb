@@ -11,7 +11,7 @@ Partial Public Class frmFrontOffice
         tbBarCode.Focus()
     End Sub
 
-    Private Sub btn_Hold_Click(sender As Object, e As EventArgs)
+    Private Sub btn_Hold_Click(sender As Object, e As EventArgs) Handles btn_Hold.Click
 
         ' Nothing happens while Cphone holds any text.
         If Cphone = "" Then

@@ -230,7 +230,7 @@ Partial Public Class frmFrontOffice
 
     End Sub
 
-    Private Sub frmFrontOffice_FormClosed(sender As Object, e As FormClosedEventArgs)
+    Private Sub frmFrontOffice_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         Try
             ' Records the sign-out. A failure here is ignored so that the displays still close.
             POSBuissnes.UserInOut.AddUserInOut(My.Settings.UserId, Now.Date, Now.Date, Date.Now, 2)

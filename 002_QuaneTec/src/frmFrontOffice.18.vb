@@ -15,7 +15,7 @@ Partial Public Class frmFrontOffice
     ''' loads panels, 20/21 edit the price, 22 the quantity, 23 the total and 25 toggles IsReplP1P2.
     ''' Col_Column1 renames sample items. Each path recalculates the affected line values.
     ''' </summary>
-    Private Sub nformationOFOrdersGV_CellMouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs)
+    Private Sub nformationOFOrdersGV_CellMouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles nformationOFOrdersGV.CellMouseClick
 
 
 

@@ -56,7 +56,7 @@ Partial Public Class frmFrontOffice
             DtPriceCombo.Rows.InsertAt(PriceGift, 3)
         End If
     End Sub
-    Private Sub frmFrontOffice_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub frmFrontOffice_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
         If ActiveScreens = True Then
             If CSModule.PosFromTxt = "1" Then

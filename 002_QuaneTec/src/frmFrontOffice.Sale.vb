@@ -323,7 +323,7 @@ Partial Public Class frmFrontOffice
 #End Region
 
 #Region "Items and combos"
-    Private Sub tbBarCode_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub tbBarCode_KeyDown(sender As Object, e As KeyEventArgs) Handles tbBarCode.KeyDown
         If e.KeyCode = Keys.Enter Then AddProductToGVByBarcode(False)
     End Sub
 

@@ -511,7 +511,7 @@ Public Class frmPayment
             ok.Clear()
         End If
     End Sub
-    Private Sub cbTaxFree_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbTaxFree_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbTaxFree.CheckedChanged
         tbTaxFree.Focus()
     End Sub
 
@@ -1169,7 +1169,7 @@ Public Class frmPayment
         nPaymentsType = PaymentsTypes.Gift
     End Sub
 
-    Private Sub gvGift_CellContentClick(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub gvGift_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles gvGift.CellContentClick
 
     End Sub
 

@@ -242,7 +242,7 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
         ' tbInvoiceID is cleared after every reload, whether or not invoices were found.
         tbInvoiceID.Clear()
     End Sub
-    Private Sub gvAllMasterInvoice_CellClick(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub gvAllMasterInvoice_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles gvAllMasterInvoice.CellClick
         ' A header click gives RowIndex -1. SelectedRowIndex is then set to -1 to mark that no
         ' invoice is selected.
         If e.RowIndex <> -1 Then
@@ -289,7 +289,7 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
             SelectedRowIndex = -1
         End If
     End Sub
-    Private Sub cmbGroupItem_SelectionChangeCommitted_1(sender As Object, e As EventArgs)
+    Private Sub cmbGroupItem_SelectionChangeCommitted_1(sender As Object, e As EventArgs) Handles cmbGroupItem.SelectionChangeCommitted
         dtProductInformation = SalesReport_CustomerCarsMaker.dtAllProductsInformation(cmbGroupItem.SelectedValue)
         Dim dr As DataRow
         dr = dtProductInformation.NewRow()
@@ -315,7 +315,7 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
         End If
     End Sub
 
-    Private Sub cmdProduct_SelectionChangeCommitted(sender As Object, e As EventArgs)
+    Private Sub cmdProduct_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles cmdProduct.SelectionChangeCommitted
         FillExpenses()
         FillGV_AllMasterInvoice()
         ' Here the labels are zeroed when a single product is chosen, not when "All Items" is.
@@ -326,7 +326,7 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
         End If
     End Sub
 
-    Private Sub txtItemCode_KeyUp(sender As Object, e As KeyEventArgs)
+    Private Sub txtItemCode_KeyUp(sender As Object, e As KeyEventArgs) Handles txtItemCode.KeyUp
         If e.KeyCode = Keys.Enter Then
             If txtItemCode.Text.Length > 0 Then
                 Me.cmbGroupItem.SelectedIndex = 0
@@ -370,7 +370,7 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
 
     End Sub
 
-    Private Sub tbInvoiceID_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub tbInvoiceID_KeyDown(sender As Object, e As KeyEventArgs) Handles tbInvoiceID.KeyDown
         ' 13 is Enter and 37 is Left Arrow, and both move the cursor to tbInvoiceID2.
         If e.KeyCode = 13 Then
             tbInvoiceID2.Focus()
@@ -380,18 +380,18 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
 
     End Sub
 
-    Private Sub mtbStartDiscount_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub mtbStartDiscount_KeyPress(sender As Object, e As KeyPressEventArgs) Handles mtbStartDiscount.KeyPress
         numeric_(mtbStartDiscount, e, ValidType.Dob)
     End Sub
 
-    Private Sub mtbStartDiscount_Leave(sender As Object, e As EventArgs)
+    Private Sub mtbStartDiscount_Leave(sender As Object, e As EventArgs) Handles mtbStartDiscount.Leave
     End Sub
 
-    Private Sub mtbEndDiscount_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub mtbEndDiscount_KeyPress(sender As Object, e As KeyPressEventArgs) Handles mtbEndDiscount.KeyPress
         numeric_(mtbEndDiscount, e, ValidType.Dob)
     End Sub
 
-    Private Sub mtbEndDiscount_Leave(sender As Object, e As EventArgs)
+    Private Sub mtbEndDiscount_Leave(sender As Object, e As EventArgs) Handles mtbEndDiscount.Leave
     End Sub
 
     Private Sub btnRefresh_Click(sender As Object, e As EventArgs)
@@ -399,14 +399,14 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
         FillGV_AllMasterInvoice()
     End Sub
 
-    Private Sub btnPrintSelectedInvoice_Click(sender As Object, e As EventArgs)
+    Private Sub btnPrintSelectedInvoice_Click(sender As Object, e As EventArgs) Handles btnPrintSelectedInvoice.Click
         If dtAllMasterInvoice.Rows.Count > 0 Then
             ' CurrentRow must not be Nothing here.
             PrintCrystalReport.PrintDetailsOfTheLastInvoiceBySetting(dtAllMasterInvoice.Rows(gvAllMasterInvoice.CurrentRow.Index)("point_No"), False, SlaveInv_No, False, CompanyIncludeTax)
         End If
     End Sub
 
-    Private Sub btnDailyReportTotalSalesByUsers_Click(sender As Object, e As EventArgs)
+    Private Sub btnDailyReportTotalSalesByUsers_Click(sender As Object, e As EventArgs) Handles btnDailyReportTotalSalesByUsers.Click
 
 
         If gvAllMasterInvoice.Rows.Count > 0 Then
@@ -430,7 +430,7 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
         End If
     End Sub
 
-    Private Sub btnSalesTaxReports_Click(sender As Object, e As EventArgs)
+    Private Sub btnSalesTaxReports_Click(sender As Object, e As EventArgs) Handles btnSalesTaxReports.Click
         If gvAllMasterInvoice.Rows.Count > 0 Then
             Dim Values As New frm_PrinterSettings()
 
@@ -474,7 +474,7 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
         End If
     End Sub
 
-    Private Sub btnDailyReportToSalesProducts_Click_1(sender As Object, e As EventArgs)
+    Private Sub btnDailyReportToSalesProducts_Click_1(sender As Object, e As EventArgs) Handles btnDailyReportToSalesProducts.Click
         If gvAllMasterInvoice.Rows.Count > 0 Then
 
             If AllowToClick Then
@@ -541,7 +541,7 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
         End If
     End Sub
 
-    Private Sub btnComprehensiveReport_Click(sender As Object, e As EventArgs)
+    Private Sub btnComprehensiveReport_Click(sender As Object, e As EventArgs) Handles btnComprehensiveReport.Click
         If gvAllMasterInvoice.Rows.Count > 0 Then
             If AllowToClick Then
                 AllowToClick = Not AllowToClick
@@ -554,7 +554,7 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
         End If
     End Sub
 
-    Private Sub btnSalesProductbygroup_Click(sender As Object, e As EventArgs)
+    Private Sub btnSalesProductbygroup_Click(sender As Object, e As EventArgs) Handles btnSalesProductbygroup.Click
         If gvAllMasterInvoice.Rows.Count > 0 Then
             If AllowToClick Then
                 AllowToClick = Not AllowToClick
@@ -570,7 +570,7 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
     ''' Unlike the other reports, this one does not need any invoices in the grid and takes none of
     ''' the filters.
     ''' </summary>
-    Private Sub btnLessLimitOfRequest_Click(sender As Object, e As EventArgs)
+    Private Sub btnLessLimitOfRequest_Click(sender As Object, e As EventArgs) Handles btnLessLimitOfRequest.Click
         If AllowToClick Then
             AllowToClick = Not AllowToClick
             Dim myreport As New frmCrystal_ReportsViewer()

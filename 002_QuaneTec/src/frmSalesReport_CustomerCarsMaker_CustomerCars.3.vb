@@ -9,7 +9,7 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
     ''' Yes prints directly and No opens the preview and then the Crystal viewer. Any other dialog
     ''' result does nothing, and any exception is discarded.
     ''' </summary>
-    Private Sub btnSalesByDay_Click(sender As Object, e As EventArgs)
+    Private Sub btnSalesByDay_Click(sender As Object, e As EventArgs) Handles btnSalesByDay.Click
         Try
             Dim frmPrinterSett As New frm_PrinterSettings
             Dim dlgRes As DialogResult = frmPrinterSett.ShowDialog()
@@ -43,7 +43,7 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub btnSalesByDate_Click(sender As Object, e As EventArgs)
+    Private Sub btnSalesByDate_Click(sender As Object, e As EventArgs) Handles btnSalesByDate.Click
         Dim app As Microsoft.Office.Interop.Excel.Application = New Microsoft.Office.Interop.Excel.Application()
         Dim Sbook As Microsoft.Office.Interop.Excel.Workbook = app.Workbooks.Add()
         Dim Sheet As Microsoft.Office.Interop.Excel.Worksheet = Sbook.ActiveSheet
@@ -93,7 +93,7 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
         app.Quit()
 
     End Sub
-    Private Sub gvAllMasterInvoice_KeyUp(sender As Object, e As KeyEventArgs)
+    Private Sub gvAllMasterInvoice_KeyUp(sender As Object, e As KeyEventArgs) Handles gvAllMasterInvoice.KeyUp
         ' With one row or none there is nowhere to move, so keys are ignored.
         If gvAllMasterInvoice.Rows.Count > 1 Then
             ' Keys.Next has the same value as Keys.PageDown, so PageDown passes this filter and
@@ -150,7 +150,7 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
             End If
         End If
     End Sub
-    Private Sub tbInvoiceID_TextChanged(sender As Object, e As EventArgs)
+    Private Sub tbInvoiceID_TextChanged(sender As Object, e As EventArgs) Handles tbInvoiceID.TextChanged
         If tbInvoiceID.Text.Length > 0 Then
             If Not IsNumeric(tbInvoiceID.Text) Then
                 If InterfaceLanguage = InterfaceArabic Then
@@ -165,7 +165,7 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
             End If
         End If
     End Sub
-    Private Sub cmdOrderType_SelectionChangeCommitted(sender As Object, e As EventArgs)
+    Private Sub cmdOrderType_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles cmdOrderType.SelectionChangeCommitted
         ' Expenses are loaded before the invoices because the profit and cash totals read
         ' lblExpenses.
         FillExpenses()
@@ -177,7 +177,7 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
         lblBeginValue.Text = "0.000"
         lblPointValue.Text = "0.000"
     End Sub
-    Private Sub cbxAllInvoice_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub cbxAllInvoice_CheckedChanged(sender As Object, e As EventArgs) Handles cbxAllInvoice.CheckedChanged
         FillExpenses()
         FillGV_AllMasterInvoice()
     End Sub

@@ -173,7 +173,7 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
     ''' gives their own in and out times; -1 gives the first in and last out of the dates. The
     ''' report is then refreshed.
     ''' </summary>
-    Private Sub dtpStartDate_CloseUp(sender As Object, e As EventArgs)
+    Private Sub dtpStartDate_CloseUp(sender As Object, e As EventArgs) Handles dtpStartDate.CloseUp
 
         If chkByShift.Checked = True Then
             If cmdCashier.SelectedValue <> -1 Then
@@ -250,7 +250,7 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
     End Sub
 
 
-    Private Sub btnRelatedItem_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub btnRelatedItem_KeyDown(sender As Object, e As KeyEventArgs) Handles btnRelatedItem.KeyDown
         If (e.KeyCode = Keys.Back) Then
             keyDownStrting = ""
         Else
@@ -272,7 +272,7 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
     ''' </summary>
     Private keyDownStrting As String
 
-    Private Sub btnDailyReportToSalesProducts_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub btnDailyReportToSalesProducts_KeyDown(sender As Object, e As KeyEventArgs) Handles btnDailyReportToSalesProducts.KeyDown
         If (e.KeyCode = Keys.Back) Then
             keyDownStrting = ""
         Else
@@ -297,7 +297,7 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
             Return Convert.ToChar(lpChar(0))
         End If
     End Function
-    Private Sub dtpEndDate_CloseUp(sender As Object, e As EventArgs)
+    Private Sub dtpEndDate_CloseUp(sender As Object, e As EventArgs) Handles dtpEndDate.CloseUp
         If chkByShift.Checked = True Then
             If cmdCashier.SelectedValue <> -1 Then
                 Dim dtUser As DataTable
@@ -374,7 +374,7 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
         FillGV_AllMasterInvoice()
     End Sub
 
-    Private Sub dtpEndDate_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub dtpEndDate_ValueChanged(sender As Object, e As EventArgs) Handles dtpEndDate.ValueChanged
         ' While FirstTime is True, value changes skip both the lookups and the refresh.
         If FirstTime = True Then
             Exit Sub
@@ -451,7 +451,7 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
 
         FillGV_AllMasterInvoice()
     End Sub
-    Private Sub mtbStartDiscount_Validating(sender As Object, e As CancelEventArgs)
+    Private Sub mtbStartDiscount_Validating(sender As Object, e As CancelEventArgs) Handles mtbStartDiscount.Validating
         ' Only values over 100 are rejected. An empty box (Val gives 0) and negative values pass
         ' and refresh the report.
         If Val(mtbStartDiscount.Text) > 100 Then
@@ -469,7 +469,7 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
         FillGV_AllMasterInvoice()
     End Sub
 
-    Private Sub mtbEndDiscount_Validating(sender As Object, e As CancelEventArgs)
+    Private Sub mtbEndDiscount_Validating(sender As Object, e As CancelEventArgs) Handles mtbEndDiscount.Validating
         If Val(mtbEndDiscount.Text) > 100 Then
             If modGame.InterfaceLanguage = modGame.InterfaceArabic Then
                 SharedFunction.ShowMessageFunction("الحد الأعلى لنسبة الخصم هو 100 %")

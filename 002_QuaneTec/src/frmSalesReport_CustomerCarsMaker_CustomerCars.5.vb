@@ -11,7 +11,7 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
     Friend WithEvents ProgressBar1 As ProgressBar
     Friend WithEvents Label3 As Label
 
-    Private Sub dtpStartDate_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub dtpStartDate_ValueChanged(sender As Object, e As EventArgs) Handles dtpStartDate.ValueChanged
         If chkByShift.Checked Then
             If StartTime <> "00:00" Then
             End If
@@ -99,7 +99,7 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
         End If
     End Sub
 
-    Private Sub cmdCashier_SelectionChangeCommitted(sender As Object, e As EventArgs)
+    Private Sub cmdCashier_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles cmdCashier.SelectionChangeCommitted
         If chkByShift.Checked Then
             If cmdCashier.SelectedValue <> -1 Then
                 Dim dtUserInOut As DataTable
@@ -192,7 +192,7 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
         txtTotalPriceForSelectedInoice.Text = "0.000"
     End Sub
 
-    Private Sub chkByShift_CheckStateChanged(sender As Object, e As EventArgs)
+    Private Sub chkByShift_CheckStateChanged(sender As Object, e As EventArgs) Handles chkByShift.CheckStateChanged
         ' While ChngFromShift is False, toggling the box changes nothing and nothing is refreshed.
         If ChngFromShift Then
             If chkByShift.Checked Then
@@ -288,7 +288,7 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
     End Sub
 
 
-    Private Sub Button1_Click_1(sender As Object, e As EventArgs)
+    Private Sub Button1_Click_1(sender As Object, e As EventArgs) Handles Button1.Click
         ' With an empty grid the loop does not run, and the bar is never shown.
         For A = 0 To gvAllMasterInvoice.Rows.Count - 1
             If A = -1 Then
@@ -325,7 +325,7 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
         ProgressBar1.Visible = False
     End Sub
 
-    Private Sub Button2_Click(sender As Object, e As EventArgs)
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         If gvAllMasterInvoice.Rows.Count > 0 Then
             ' Prints whatever SlaveInv_No and PosNo already hold. The row count check only guards
             ' against an empty grid.

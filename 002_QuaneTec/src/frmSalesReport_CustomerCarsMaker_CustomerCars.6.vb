@@ -9,7 +9,7 @@ Imports System.Web
 Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
     Inherits System.Windows.Forms.Form
 
-    Private Sub tbInvoiceID2_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub tbInvoiceID2_KeyDown(sender As Object, e As KeyEventArgs) Handles tbInvoiceID2.KeyDown
 
         If e.KeyCode = Keys.Enter Then
             If Trim(tbInvoiceID.Text).Length > 0 Or Trim(tbInvoiceID2.Text).Length > 0 Then
@@ -165,7 +165,7 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
         End If
     End Sub
 
-    Private Sub tbInvoiceID2_TextChanged(sender As Object, e As EventArgs)
+    Private Sub tbInvoiceID2_TextChanged(sender As Object, e As EventArgs) Handles tbInvoiceID2.TextChanged
         If tbInvoiceID2.Text.Length > 0 Then
             If Not IsNumeric(tbInvoiceID2.Text) Then
                 If InterfaceLanguage = InterfaceArabic Then
@@ -182,7 +182,7 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
         End If
     End Sub
 
-    Private Sub Button3_Click(sender As Object, e As EventArgs)
+    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
         userFdate = Format(dtpStartDate.Value, "dd/MM/yyyy")
         userTdate = Format(dtpEndDate.Value, "dd/MM/yyyy")
         userFtime = mtbStartTime.Text
@@ -234,11 +234,11 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
 
     End Sub
 
-    Private Sub BRefresh_Click(sender As Object, e As EventArgs)
+    Private Sub BRefresh_Click(sender As Object, e As EventArgs) Handles BRefresh.Click
         FillExpenses()
         FillGV_AllMasterInvoice()
     End Sub
-    Private Sub cmdCustomers_SelectionChangeCommitted(sender As Object, e As EventArgs)
+    Private Sub cmdCustomers_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles cmdCustomers.SelectionChangeCommitted
 
         ' An "All Cars" row is inserted at index 0 so it comes first. Its value is its own display
         ' text because ValueMember is Cust_CarNumber.
@@ -273,7 +273,7 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
         lblPointValue.Text = "0.000"
     End Sub
 
-    Private Sub cmbCustomerCars_SelectionChangeCommitted(sender As Object, e As EventArgs)
+    Private Sub cmbCustomerCars_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles cmbCustomerCars.SelectionChangeCommitted
         FillGV_AllMasterInvoice()
     End Sub
 

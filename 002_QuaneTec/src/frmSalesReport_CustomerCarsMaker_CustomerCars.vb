@@ -204,7 +204,7 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
             Me.Location = New Point(Me.Location.X, 0)
         End If
     End Sub
-    Private Sub mtbStartTime_TypeValidationCompleted(sender As Object, e As TypeValidationEventArgs)
+    Private Sub mtbStartTime_TypeValidationCompleted(sender As Object, e As TypeValidationEventArgs) Handles mtbStartTime.TypeValidationCompleted
         If e.IsValidInput = False Then
             ' A cleared mask trims to ":". That case counts as valid, so the error is cleared and
             ' the lists reload.
@@ -231,7 +231,7 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
         End If
     End Sub
 
-    Private Sub mtbEndTime_TypeValidationCompleted(sender As Object, e As TypeValidationEventArgs)
+    Private Sub mtbEndTime_TypeValidationCompleted(sender As Object, e As TypeValidationEventArgs) Handles mtbEndTime.TypeValidationCompleted
         If e.IsValidInput = False Then
             ' A cleared mask trims to ":". That case counts as valid, so the error is cleared and
             ' the lists reload.

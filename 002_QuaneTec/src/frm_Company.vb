@@ -515,7 +515,7 @@ Public Class frm_Company
         End If
     End Sub
 
-    Private Sub txtAddress_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtAddress_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAddress.TextChanged
         'Change Input language to Arabic'
         Try
             InputLanguage.CurrentInputLanguage = InputLanguage.InstalledInputLanguages(1)

@@ -139,7 +139,7 @@ Public Class frm_Giftvoucher
         Return CInt(lowValue + (sample Mod range))
     End Function
 
-    Private Sub cmbCustomerName_TextChanged(sender As Object, e As EventArgs)
+    Private Sub cmbCustomerName_TextChanged(sender As Object, e As EventArgs) Handles cmbCustomerName.TextChanged
         txtCustomerNo.Text = cmbCustomerName.ValueMember.ToString()
     End Sub
 

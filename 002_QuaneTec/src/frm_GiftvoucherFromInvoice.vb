@@ -129,7 +129,7 @@ Public Class frm_GiftvoucherFromInvoice
             Loop
         End Using
     End Function
-    Private Sub cmbCustomerName_TextChanged(sender As Object, e As EventArgs)
+    Private Sub cmbCustomerName_TextChanged(sender As Object, e As EventArgs) Handles cmbCustomerName.TextChanged
         txtCustomerNo.Text = cmbCustomerName.ValueMember.ToString
     End Sub
     Private Sub BtnLogo_Click(sender As System.Object, e As System.EventArgs) Handles BtnLogo.Click

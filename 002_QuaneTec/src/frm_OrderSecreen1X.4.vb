@@ -12,7 +12,7 @@ Partial Public Class frm_OrderSecreen1X
     ''' black again once it falls below. Slots are handled one by one, so a start time that cannot
     ''' be parsed throws and the slots after it are not updated on that tick.
     ''' </summary>
-    Private Sub Timer1_Tick(sender As Object, e As EventArgs)
+    Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
         ' A hidden elapsed label marks an empty slot, which is skipped.
         If lblTimeEnd1.Visible Then
             ' Any Tag that is not today's date in exactly this format takes the cross-midnight

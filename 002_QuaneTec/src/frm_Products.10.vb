@@ -245,7 +245,7 @@ Partial Public Class frm_Products
 #End Region
 
 
-    Private Sub btn_AutoGenarateBarcode_Click(sender As Object, e As EventArgs)
+    Private Sub btn_AutoGenarateBarcode_Click(sender As Object, e As EventArgs) Handles btn_AutoGenarateBarcode.Click
 
         If cmbSubCatName.Text = "" Then
 
@@ -341,7 +341,7 @@ Partial Public Class frm_Products
     End Sub
 
 
-    Private Sub btn_BarcodItemM_Click(sender As Object, e As EventArgs)
+    Private Sub btn_BarcodItemM_Click(sender As Object, e As EventArgs) Handles btn_BarcodItemM.Click
         If cmbSubCatName.Text = "" Then
             Dim f As New frm_Msg(SharedFunction.ChangeMessages("PleaseChoosemainCategory"), False, 0)
             f.ShowDialog()
@@ -449,7 +449,7 @@ Partial Public Class frm_Products
         AddBarcode_Arr = New ArrayList
     End Sub
 
-    Private Sub CmbStoreQty_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub CmbStoreQty_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CmbStoreQty.SelectedIndexChanged
         Try
             Dim dt As New DataTable
             If txtP_Barcode.Text <> String.Empty Then

@@ -238,7 +238,7 @@ Partial Public Class frm_Products
         End Try
     End Sub
 
-    Private Sub btn_RunCompare_Click(sender As Object, e As EventArgs)
+    Private Sub btn_RunCompare_Click(sender As Object, e As EventArgs) Handles btn_RunCompare.Click
         Dim ds As New DataSet
         Try
             ' When prices exclude tax, 1 is passed in place of SalePriceType, the same mode that
@@ -260,7 +260,7 @@ Partial Public Class frm_Products
         End Try
 
     End Sub
-    Private Sub btn_SaveQty_Click(sender As Object, e As EventArgs)
+    Private Sub btn_SaveQty_Click(sender As Object, e As EventArgs) Handles btn_SaveQty.Click
 
         Dim dt As New DataTable
         dt = POSBuissnes.Product.getMultQTy(txtP_Barcode.Text, CmbStoreQty.SelectedValue, CompID, cmbBranches.SelectedValue)

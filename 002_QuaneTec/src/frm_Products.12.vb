@@ -73,7 +73,7 @@ Partial Public Class frm_Products
         ' next save.
         CB_UpdateOld.Checked = False
     End Sub
-    Private Sub Btn_SelectLogo_Click(sender As Object, e As EventArgs)
+    Private Sub Btn_SelectLogo_Click(sender As Object, e As EventArgs) Handles Btn_SelectLogo.Click
 
         imgType = 1
         ItemImage = 1
@@ -92,7 +92,7 @@ Partial Public Class frm_Products
             btn_DisplayScreen.Tag = Filepath
         End If
     End Sub
-    Private Sub btn_DisplayScreen_Click(sender As Object, e As EventArgs)
+    Private Sub btn_DisplayScreen_Click(sender As Object, e As EventArgs) Handles btn_DisplayScreen.Click
         imgType = 2
         ' Picking a display-screen image always sets ViewImage to 1, whatever ItemImage holds.
         ViewImage = 1
@@ -101,7 +101,7 @@ Partial Public Class frm_Products
         btn_DisplayScreen.Tag = Filepath
 
     End Sub
-    Private Sub btn_DeleteLogo_Click(sender As Object, e As EventArgs)
+    Private Sub btn_DeleteLogo_Click(sender As Object, e As EventArgs) Handles btn_DeleteLogo.Click
 
         ' The Arabic interface gets a fixed Arabic prompt; every other language gets the English
         ' text.
@@ -124,7 +124,7 @@ Partial Public Class frm_Products
             msg.ShowDialog()
         End If
     End Sub
-    Private Sub btn_DeleteDisplayScreenImage_Click(sender As Object, e As EventArgs)
+    Private Sub btn_DeleteDisplayScreenImage_Click(sender As Object, e As EventArgs) Handles btn_DeleteDisplayScreenImage.Click
 
         msgResult = MessageBox.Show(SharedFunction.ChangeMessages("Areyousureyouwanttodeletetheimage"), SharedFunction.ChangeMessages("DeleteRecord"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
         If msgResult = MsgBoxResult.Yes Then

@@ -208,7 +208,7 @@ Partial Public Class frm_Products
         Btn_Excel.Enabled = False
     End Sub
 
-    Private Sub Btn_ExpiaryDateRep_Click(sender As Object, e As EventArgs)
+    Private Sub Btn_ExpiaryDateRep_Click(sender As Object, e As EventArgs) Handles Btn_ExpiaryDateRep.Click
         ' Dates are passed as short-date strings, so their format follows the current culture.
         Dim StartDate As String = dtpStartDate.Value.ToShortDateString()
         Dim EndDate As String = dtpEndDate.Value.ToShortDateString()
@@ -370,10 +370,10 @@ Partial Public Class frm_Products
     Private Sub txtQtyPrint_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtQtyPrint.KeyPress
         numeric_(txtQtyPrint, e, ValidType.Number)
     End Sub
-    Private Sub txtP_Barcode_GotFocus(sender As Object, e As EventArgs)
+    Private Sub txtP_Barcode_GotFocus(sender As Object, e As EventArgs) Handles txtP_Barcode.GotFocus
         txtP_Barcode.SelectAll()
     End Sub
-    Private Sub txtP_Barcode_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtP_Barcode_LostFocus(sender As Object, e As EventArgs) Handles txtP_Barcode.LostFocus
         ' A blank barcode skips the lookup, but the save labels below are still hidden.
         If Trim$(txtP_Barcode.Text) <> "" Then
             Dim dt As New DataTable
@@ -560,7 +560,7 @@ Partial Public Class frm_Products
         End If
     End Sub
 
-    Private Sub txtP_Barcode_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs)
+    Private Sub txtP_Barcode_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles txtP_Barcode.Validating
         If Me.txtP_Barcode.Text.Trim <> "" Then
             ' A 7-character code starting with 21 to 25 is refused unless scale mode is on. For
             ' example, "2312345" is refused. e.Cancel is left unset, so the user is steered back

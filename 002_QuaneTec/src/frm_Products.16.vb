@@ -47,7 +47,7 @@ Partial Public Class frm_Products
     ''' Adds the typed quantity to the stock held before this edit. With CurrentQty "10" and an
     ''' entry of "-3", the current quantity becomes 7.
     ''' </summary>
-    Private Sub txtAddQty_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub txtAddQty_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtAddQty.Validating
         ' A blank entry leaves the current quantity unchanged. Val of a blank or unreadable
         ' CurrentQty is 0.
         If txtAddQty.Text.Trim <> "" Then
@@ -98,7 +98,7 @@ Partial Public Class frm_Products
         End If
     End Sub
 
-    Private Sub CB_scale_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub CB_scale_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CB_scale.KeyDown
         ' Two Tabs skip one control in the tab order. SendKeys goes to whichever window is active.
         If (e.KeyCode = Keys.Enter) Then
             SendKeys.Send("{TAB}")
@@ -127,7 +127,7 @@ Partial Public Class frm_Products
         End If
     End Sub
 
-    Private Sub txtp_Price3_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub txtp_Price3_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtp_Price3.Validating
         If txtp_Price3.Text <> "" Then
             ' Same tidy rule as the other price fields. Val reads only "." as the decimal point
             ' and stops at the first character it cannot read.
@@ -156,7 +156,7 @@ Partial Public Class frm_Products
     End Sub
 
 
-    Private Sub txtCost_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub txtCost_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtCost.Validating
         Dim frm_Msg As frm_Msg
         ' Val of an empty price 1 is 0, so any positive cost is rejected while price 1 is blank.
         ' Both sides are compared before tidying, so "5.0" and "5" count as equal.
@@ -179,7 +179,7 @@ Partial Public Class frm_Products
             End If
         End If
     End Sub
-    Private Sub ll_SubCat_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub ll_SubCat_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles ll_SubCat.LinkClicked
         ' The guard stops a second sub-category window from opening. ShowDialog blocks, so the
         ' combo and tree reload only after it closes, and sub categories added there then appear.
         If IsLoaded("frm_SubCategory") = False Then
@@ -193,7 +193,7 @@ Partial Public Class frm_Products
         End If
     End Sub
 
-    Private Sub dtp_DateDayCount_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub dtp_DateDayCount_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles dtp_DateDayCount.Validating
         Dim frm_Msg As frm_Msg
         ' This is the text of the mask when nothing has been typed. A blank date skips both
         ' checks.

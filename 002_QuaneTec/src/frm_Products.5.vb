@@ -232,7 +232,7 @@ Partial Public Class frm_Products
     Public Property IsPurchases As Boolean
     Public Property PurBarcode As String
     Public Property IsAddNew As Boolean
-    Private Sub btnSave_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnSave_Click(sender As System.Object, e As System.EventArgs) Handles btn_StripSave.Click
         Dim f_msg As frm_Msg
         Dim objfrm As frm_Payment
         ' Captured before any validation, so PurBarcode holds the typed barcode even when the save

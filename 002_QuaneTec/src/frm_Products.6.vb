@@ -401,7 +401,7 @@ Partial Public Class frm_Products
 		Return False
 	End Function
 
-	Private Sub btnUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub btnUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_StripUpdate.Click
 		' Opr 2 puts the form in edit mode. The barcode is copied to the balance and supplier
 		' fields.
 		Opr = 2

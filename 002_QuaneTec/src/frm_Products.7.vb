@@ -277,7 +277,7 @@ Partial Public Class frm_Products
 
     End Sub
 
-    Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_StripDelete.Click
         Dim MsgChk As MsgBoxResult
 
         If InterfaceLanguage = InterfaceArabic Then
@@ -306,7 +306,7 @@ Partial Public Class frm_Products
         End If
     End Sub
 
-    Private Sub btnNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_StripNew.Click
         Call EnableControls()
         Call ClearComponetns()
 

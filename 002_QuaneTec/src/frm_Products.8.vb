@@ -413,7 +413,7 @@ Partial Public Class frm_Products
         Call numeric_(Me.txtP_CurrentQty, e, ValidType.Number)
     End Sub
 
-    Private Sub txtp_Price3_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtp_Price3_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtp_Price3.KeyPress
         Call numeric_(Me.txtp_Price3, e, ValidType.Dob)
     End Sub
 
@@ -422,7 +422,7 @@ Partial Public Class frm_Products
         Call numeric_(sender, e, ValidType.Number)
     End Sub
 
-    Private Sub txtP_EDesc_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtP_EDesc_TextChanged(sender As Object, e As EventArgs) Handles txtP_EDesc.TextChanged
         ' Mirroring runs only while Opr is 2 and the interface is English. ClearComponetns sets
         ' Opr to 1, so a cleared form does not mirror.
         If Opr = 2 And InterfaceLanguage = InterfaceEnglish Then
@@ -432,7 +432,7 @@ Partial Public Class frm_Products
         End If
     End Sub
 
-    Private Sub txtAddQty_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtAddQty_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtAddQty.KeyPress
         ' This allows digits, "-", "." and backspace (characters 45, 46 and 8). Any other key is
         ' cancelled by setting it to Chr(0).
         If (e.KeyChar >= "0" And e.KeyChar <= "9") Or e.KeyChar = "-" Or e.KeyChar = "." Or e.KeyChar = Convert.ToChar(45) Or e.KeyChar = Convert.ToChar(46) Or e.KeyChar = Convert.ToChar(8) Then ' allow '0' To '9', '-', '.', backspace
@@ -452,7 +452,7 @@ Partial Public Class frm_Products
     Private Sub btnExit_Click(sender As Object, e As EventArgs) Handles btn_StripExit.Click
         Me.Close()
     End Sub
-    Private Sub btnRefresh_Click(sender As Object, e As EventArgs)
+    Private Sub btnRefresh_Click(sender As Object, e As EventArgs) Handles btn_StripRefresh.Click
         DisableControls()
         ClearComponetns()
         Call Load_TreeProducts()

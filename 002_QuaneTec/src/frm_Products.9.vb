@@ -10,7 +10,7 @@ Imports WebEye.Controls.WinForms.WebCameraControl
 Partial Public Class frm_Products
     Inherits System.Windows.Forms.Form
 
-    Private Sub btnExpendTree_Click(sender As Object, e As EventArgs)
+    Private Sub btnExpendTree_Click(sender As Object, e As EventArgs) Handles Btn_ExpendTree.Click
         If Btn_ExpendTree.Text = "+" Then
             TreeProduct.Nodes.Clear()
             Dim Dt As DataSet
@@ -159,7 +159,7 @@ Partial Public Class frm_Products
         Btn_ItemsTrans.Visible = False
     End Sub
 
-    Private Sub ItemSearchButton_Click(sender As Object, e As EventArgs)
+    Private Sub ItemSearchButton_Click(sender As Object, e As EventArgs) Handles btn_StripSearch.Click
         Dim frmsearchitem As New frm_SearchAboutItemByPartOfName("", False, cmbBranches.SelectedValue)
         frmsearchitem.ShowDialog()
 
@@ -443,7 +443,7 @@ Partial Public Class frm_Products
         txtP_AName.SelectAll()
     End Sub
 
-    Private Sub txtP_EDesc_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtP_EDesc_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtP_EDesc.GotFocus
         txtP_EDesc.SelectAll()
     End Sub
 
@@ -472,7 +472,7 @@ Partial Public Class frm_Products
         End If
     End Sub
 
-    Private Sub TreeProduct_AfterSelect(sender As Object, e As TreeViewEventArgs)
+    Private Sub TreeProduct_AfterSelect(sender As Object, e As TreeViewEventArgs) Handles TreeProduct.AfterSelect
         AddBarcode_Arr = New ArrayList
         ' Level 0 is a main category, 1 a subcategory, 2 a product. Deeper nodes fall to the Else
         ' branch.

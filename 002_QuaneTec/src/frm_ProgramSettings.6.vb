@@ -18,7 +18,7 @@ Imports POSDataAccess
 Partial Public Class frm_ProgramSettings
     Inherits System.Windows.Forms.Form
 
-    Private Sub btn_TranschequeAcc_Click(sender As Object, e As EventArgs)
+    Private Sub btn_TranschequeAcc_Click(sender As Object, e As EventArgs) Handles btn_TranschequeAcc.Click
         Dim dtSelectCheck As DataTable
         Dim TRANSVC As New ValroNex.Transaction(ConnectionString, ConnectionStringAccount)
         Dim CheckTitle As String
@@ -63,14 +63,14 @@ Partial Public Class frm_ProgramSettings
         Dim msgBox As New frm_Msg("Complete", False)
         msgBox.ShowDialog()
     End Sub
-    Private Sub btn_PurchTrans_Click(sender As Object, e As EventArgs)
+    Private Sub btn_PurchTrans_Click(sender As Object, e As EventArgs) Handles btn_PurchTrans.Click
         Dim dtSelectPurchase As New DataTable
         dtSelectPurchase = POSBuissnes.Purchase.PurchaseBetweenDate(dtpStartDate.Value.ToShortDateString, dtpEndDate.Value.ToShortDateString, True)
         GV_AllMasterPurchase.DataSource = dtSelectPurchase
         TransferDataByDisplaying(dtSelectPurchase)
     End Sub
 
-    Private Sub btn_TrasferSupplier_Click(sender As Object, e As EventArgs)
+    Private Sub btn_TrasferSupplier_Click(sender As Object, e As EventArgs) Handles btn_TrasferSupplier.Click
         Dim TRANSVC As New ValroNex.Transaction(ConnectionString, ConnectionStringAccount)
         Dim dtSupplier As New DataTable
         Dim bool As Boolean = False
@@ -96,7 +96,7 @@ Partial Public Class frm_ProgramSettings
 
     End Sub
 
-    Private Sub btn_transferserver_Click(sender As Object, e As EventArgs)
+    Private Sub btn_transferserver_Click(sender As Object, e As EventArgs) Handles btn_transferserver.Click
         ' RunWorkerAsync throws InvalidOperationException if the worker is already running, so a
         ' second click while sending does nothing.
         If BackgroundWorkerTransfer.IsBusy = False Then
@@ -106,7 +106,7 @@ Partial Public Class frm_ProgramSettings
         End If
     End Sub
 
-    Private Sub BackgroundWorkerTransfer_DoWork(sender As Object, e As DoWorkEventArgs)
+    Private Sub BackgroundWorkerTransfer_DoWork(sender As Object, e As DoWorkEventArgs) Handles BackgroundWorkerTransfer.DoWork
         Dim PostQ As New POSBuissnes.Rest
         TransferComplete = False
     End Sub
@@ -115,7 +115,7 @@ Partial Public Class frm_ProgramSettings
     ''' The worker was started from the UI thread, so this handler runs on it and can touch the
     ''' labels and show dialogs.
     ''' </summary>
-    Private Sub BackgroundWorkerTransfer_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs)
+    Private Sub BackgroundWorkerTransfer_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles BackgroundWorkerTransfer.RunWorkerCompleted
         lbl_TransDataServer.Visible = True
         lbl_TransDataServer.Text = "Done"
         TransferComplete = True
@@ -143,7 +143,7 @@ Partial Public Class frm_ProgramSettings
         End If
     End Sub
 
-    Private Sub btn_HoldInfo_Click(sender As Object, e As EventArgs)
+    Private Sub btn_HoldInfo_Click(sender As Object, e As EventArgs) Handles btn_HoldInfo.Click
         Dim frm As New frm_HoldTableInfo
         frm.ShowDialog()
     End Sub
@@ -199,7 +199,7 @@ Partial Public Class frm_ProgramSettings
         End If
 
     End Sub
-    Private Sub btn_SaveCards_Click(sender As Object, e As EventArgs)
+    Private Sub btn_SaveCards_Click(sender As Object, e As EventArgs) Handles btn_SaveCards.Click
         Dim AddOK As Boolean = False
         ' An empty secret key or zip code is sent as 0. Val reads only leading digits, so "123ab"
         ' becomes 123.
@@ -238,11 +238,11 @@ Partial Public Class frm_ProgramSettings
 
     End Sub
 
-    Private Sub txtAccountId_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtAccountId_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtAccountId.KeyPress
         Call numeric_(txtAccountId, e, ValidType.Number)
     End Sub
 
-    Private Sub txtZipCode_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtZipCode_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtZipCode.KeyPress
         Call numeric_(txtZipCode, e, ValidType.Number)
     End Sub
     Private Sub FillCardSetting()
@@ -291,7 +291,7 @@ Partial Public Class frm_ProgramSettings
 
     End Sub
 
-    Private Sub btn_saveApi_Click(sender As Object, e As EventArgs)
+    Private Sub btn_saveApi_Click(sender As Object, e As EventArgs) Handles btn_saveApi.Click
 
         ' Only the first line of CS.txt is read. The file is looked up in the process's current
         ' directory, which is not necessarily the application folder.
@@ -395,7 +395,7 @@ Partial Public Class frm_ProgramSettings
         txtUrls.Text = ""
     End Sub
 
-    Private Sub cmbBalanceCom_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cmbBalanceCom_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbBalanceCom.SelectedIndexChanged
 
         ' Only the first entry shows Cmb_BalanceCom, and it is reset to its first item each time.
         If cmbBalanceCom.SelectedIndex = 0 Then
@@ -411,12 +411,12 @@ Partial Public Class frm_ProgramSettings
 
     End Sub
 
-    Private Sub btn_ExitCards_Click(sender As Object, e As EventArgs)
+    Private Sub btn_ExitCards_Click(sender As Object, e As EventArgs) Handles btn_ExitCards.Click
 
         Me.Close()
     End Sub
 
-    Private Sub IntegrationLst_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub IntegrationLst_SelectedIndexChanged(sender As Object, e As EventArgs) Handles IntegrationLst.SelectedIndexChanged
         Try
 
             Dim myFile As New IO.StreamReader(IO.Directory.GetCurrentDirectory() & "\CS.txt")

@@ -112,11 +112,11 @@ Partial Public Class frm_User
     End Sub
 
 
-    Private Sub txtReturnProductPassword_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtReturnProductPassword_TextChanged(sender As Object, e As EventArgs) Handles txtReturnProductPassword.TextChanged
 
     End Sub
 
-    Private Sub txtDeleteItemOfGrid_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtDeleteItemOfGrid_TextChanged(sender As Object, e As EventArgs) Handles txtDeleteItemOfGrid.TextChanged
 
     End Sub
 
@@ -136,13 +136,13 @@ Partial Public Class frm_User
         End If
     End Sub
 
-    Private Sub txtReturnProductPassword_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub txtReturnProductPassword_KeyDown(sender As Object, e As KeyEventArgs) Handles txtReturnProductPassword.KeyDown
         If e.KeyCode = Keys.Enter Then
             txtReturnProductPassword.Text = GetPass(txtReturnProductPassword.Text.Length, txtReturnProductPassword.Text)
         End If
     End Sub
 
-    Private Sub txtDeleteItemOfGrid_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub txtDeleteItemOfGrid_KeyDown(sender As Object, e As KeyEventArgs) Handles txtDeleteItemOfGrid.KeyDown
         If e.KeyCode = Keys.Enter Then
             txtDeleteItemOfGrid.Text = GetPass(txtDeleteItemOfGrid.Text.Length, txtDeleteItemOfGrid.Text)
         End If

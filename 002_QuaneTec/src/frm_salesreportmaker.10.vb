@@ -113,7 +113,7 @@ Partial Public Class frm_salesreportmaker
         End Try
     End Sub
 
-    Private Sub cmbSupplier2_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cmbSupplier2_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbSupplier2.SelectedIndexChanged
         Dim dt As DataTable
         dt = POSBuissnes.SalesReportMaker.SelectGet_ReportOfProduct(DateStart2.Value.ToShortDateString, DateEnd1.Value.ToShortDateString, Val(txtQuantity.Text), cmbSupplier2.SelectedValue)
         gvProduct.DataSource = dt
@@ -123,7 +123,7 @@ Partial Public Class frm_salesreportmaker
     ''' With CB_ByShift checked, this sets the report date and time range from the cashier's
     ''' clock-in and clock-out records, then reloads expenses and invoices.
     ''' </summary>
-    Private Sub cmbSuppliers_SelectionChangeCommitted(sender As Object, e As EventArgs)
+    Private Sub cmbSuppliers_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles cmbSuppliers.SelectionChangeCommitted
         If CB_ByShift.Checked Then
             Dim Dt_UserEndShift As DataTable
             ' A cashier value of -1 takes the Else branch, which uses fixed shift flags 0 and 1
@@ -234,10 +234,10 @@ Partial Public Class frm_salesreportmaker
 
     End Sub
 
-    Private Sub CMB_SupForRet_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub CMB_SupForRet_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CMB_SupForRet.SelectedIndexChanged
         FilldataMasterReturnProducts()
     End Sub
-    Private Sub cmbCustomerGroups_SelectionChangeCommitted(sender As Object, e As EventArgs)
+    Private Sub cmbCustomerGroups_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles cmbCustomerGroups.SelectionChangeCommitted
         txtTotalCost.Text = FormatDecimals
         lblExpenses.Text = FormatDecimals
         lblReceipts.Text = FormatDecimals
@@ -246,7 +246,7 @@ Partial Public Class frm_salesreportmaker
         FillExpenses()
         FillGV_AllMasterInvoice()
     End Sub
-    Private Sub btn_UpdateMasterIvoice_Click(sender As Object, e As EventArgs)
+    Private Sub btn_UpdateMasterIvoice_Click(sender As Object, e As EventArgs) Handles btn_UpdateMasterIvoice.Click
 
         ' Maintenance step. Duplicate records in the range are deleted first, and only then are
         ' paid values recalculated.
@@ -306,7 +306,7 @@ Partial Public Class frm_salesreportmaker
         End If
     End Sub
 
-    Private Sub gvAllMasterInvoice_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub gvAllMasterInvoice_KeyDown(sender As Object, e As KeyEventArgs) Handles gvAllMasterInvoice.KeyDown
         Try
             If e.KeyCode = Keys.Delete Then
 
@@ -348,11 +348,11 @@ Partial Public Class frm_salesreportmaker
     End Sub
 
 
-    Private Sub gvSlaveInvoice_CellContentClick(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub gvSlaveInvoice_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles gvSlaveInvoice.CellContentClick
 
     End Sub
 
-    Private Sub gvSlaveInvoice_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub gvSlaveInvoice_KeyDown(sender As Object, e As KeyEventArgs) Handles gvSlaveInvoice.KeyDown
         Try
 
             If e.KeyCode = Keys.Delete Then
@@ -371,20 +371,20 @@ Partial Public Class frm_salesreportmaker
         End Try
     End Sub
 
-    Private Sub GroupBox8_Enter(sender As Object, e As EventArgs)
+    Private Sub GroupBox8_Enter(sender As Object, e As EventArgs) Handles GroupBox8.Enter
 
     End Sub
 
-    Private Sub mtbStartDiscount_TextChanged(sender As Object, e As EventArgs)
+    Private Sub mtbStartDiscount_TextChanged(sender As Object, e As EventArgs) Handles mtbStartDiscount.TextChanged
         FillExpenses()
         FillGV_AllMasterInvoice()
     End Sub
 
-    Private Sub mtbEndDiscount_TextChanged(sender As Object, e As EventArgs)
+    Private Sub mtbEndDiscount_TextChanged(sender As Object, e As EventArgs) Handles mtbEndDiscount.TextChanged
         FillExpenses()
         FillGV_AllMasterInvoice()
     End Sub
-    Private Sub btn_DailyReportToSalesProducts2_Click(sender As Object, e As EventArgs)
+    Private Sub btn_DailyReportToSalesProducts2_Click(sender As Object, e As EventArgs) Handles btn_DailyReportToSalesProducts2.Click
         If gvAllMasterInvoice.Rows.Count > 0 Then
 
 
@@ -414,7 +414,7 @@ Partial Public Class frm_salesreportmaker
         End If
     End Sub
 
-    Private Sub txt_CustomerName_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txt_CustomerName_TextChanged(sender As Object, e As EventArgs) Handles txt_CustomerName.TextChanged
 
     End Sub
 
@@ -453,11 +453,11 @@ Partial Public Class frm_salesreportmaker
 
     End Sub
 
-    Private Sub cmbSuppliers_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cmbSuppliers_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbSuppliers.SelectedIndexChanged
 
     End Sub
 
-    Private Sub lbl_Barcode_Click(sender As Object, e As EventArgs)
+    Private Sub lbl_Barcode_Click(sender As Object, e As EventArgs) Handles lbl_Barcode.Click
 
     End Sub
     ''' <summary>
@@ -507,11 +507,11 @@ Partial Public Class frm_salesreportmaker
         ProgressBar1.Visible = False
     End Sub
 
-    Private Sub cmdTax_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cmdTax_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmdTax.SelectedIndexChanged
 
     End Sub
 
-    Private Sub btn_KeyBoard1_Click(sender As Object, e As EventArgs)
+    Private Sub btn_KeyBoard1_Click(sender As Object, e As EventArgs) Handles btn_KeyBoard1.Click
         VisibleKeyBoard()
     End Sub
 
@@ -524,11 +524,11 @@ Partial Public Class frm_salesreportmaker
 
     End Sub
 
-    Private Sub TabP_SalesRep_Click(sender As Object, e As EventArgs)
+    Private Sub TabP_SalesRep_Click(sender As Object, e As EventArgs) Handles TabP_SalesRep.Click
 
     End Sub
 
-    Private Sub cmbGroupItem_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cmbGroupItem_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbGroupItem.SelectedIndexChanged
 
     End Sub
 

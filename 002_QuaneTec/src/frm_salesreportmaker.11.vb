@@ -26,7 +26,7 @@ Partial Public Class frm_salesreportmaker
     ''' Builds the total-sales-by-payment-type report. It runs only when the invoice grid has rows,
     ''' so an empty period opens no viewer.
     ''' </summary>
-    Private Sub btn_totalsalesNew_Click_1(sender As Object, e As EventArgs)
+    Private Sub btn_totalsalesNew_Click_1(sender As Object, e As EventArgs) Handles btn_totalsalesNew.Click
         If gvAllMasterInvoice.Rows.Count > 0 Then
             Dim MyNewTotalSales As New frmCrystal_ReportsViewer
 
@@ -71,15 +71,15 @@ Partial Public Class frm_salesreportmaker
         End If
     End Sub
 
-    Private Sub cmdCustomers_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cmdCustomers_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmdCustomers.SelectedIndexChanged
 
     End Sub
 
-    Private Sub cmdCashier_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cmdCashier_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmdCashier.SelectedIndexChanged
 
     End Sub
 
-    Private Sub cmd_Branch_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cmd_Branch_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmd_Branch.SelectedIndexChanged
         ' Stores the branch on PrintCrystalReport, so reports built afterwards use this branch.
         PrintCrystalReport.r_BranchID = cmd_Branch.SelectedValue
     End Sub
@@ -106,7 +106,7 @@ Partial Public Class frm_salesreportmaker
         End If
     End Sub
 
-    Private Sub btn_search_Click(sender As Object, e As EventArgs)
+    Private Sub btn_search_Click(sender As Object, e As EventArgs) Handles btn_search.Click
         Try
             ' The server connection is tested again on every search. The by-date, by-hour and
             ' chart buttons reuse this connection string.
@@ -179,7 +179,7 @@ Partial Public Class frm_salesreportmaker
 
     End Sub
 
-    Private Sub Btn_ExoprtSalesToExcel_Click(sender As Object, e As EventArgs)
+    Private Sub Btn_ExoprtSalesToExcel_Click(sender As Object, e As EventArgs) Handles Btn_ExoprtSalesToExcel.Click
         ' Exports the hourly table. Headers go in row 1 and data starts at row 2.
         If DtSalesHours.Rows.Count > 0 Then
             Dim oExcel As Excel.Application
@@ -390,7 +390,7 @@ Partial Public Class frm_salesreportmaker
     ''' The grid row index is used directly as the DtSales row index. This relies on the grid
     ''' showing DtSales rows in table order.
     ''' </summary>
-    Private Sub Gv_Sales_CellClick(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub Gv_Sales_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles Gv_Sales.CellClick
         If e.RowIndex <> -1 And _conStrServer <> "" Then
 
             If DtSales.Rows(e.RowIndex)("Barcode") <> "" Then
@@ -478,7 +478,7 @@ Partial Public Class frm_salesreportmaker
     ''' Branchs.DownloadFromServer, ignoring case, the company picker is shown and loaded from the
     ''' server.
     ''' </summary>
-    Private Sub btn_SalesProducts_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub btn_SalesProducts_KeyDown(sender As Object, e As KeyEventArgs) Handles btn_SalesProducts.KeyDown
 
         If e.KeyCode = Keys.Back Then
             keyDownStrting = ""
@@ -517,7 +517,7 @@ Partial Public Class frm_salesreportmaker
     ''' <summary>
     ''' Shows sales by hour for the selected item and hides the predicted grid.
     ''' </summary>
-    Private Sub btn_SalesAccordingDay_Click(sender As Object, e As EventArgs)
+    Private Sub btn_SalesAccordingDay_Click(sender As Object, e As EventArgs) Handles btn_SalesAccordingDay.Click
         Gv_SalesHorsPredicted.Visible = False
         Gv_SalesHorsPredicted.DataSource = Nothing
 

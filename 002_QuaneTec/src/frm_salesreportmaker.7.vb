@@ -384,7 +384,7 @@ Partial Public Class frm_salesreportmaker
     ''' shift ends on the next day, so the end date becomes the start date plus one. Without a
     ''' cashier (-1) nothing is changed here.
     ''' </summary>
-    Private Sub dtpStartDate_CloseUp(sender As Object, e As EventArgs)
+    Private Sub dtpStartDate_CloseUp(sender As Object, e As EventArgs) Handles dtpStartDate.CloseUp
         If CB_ByShift.Checked Then
             If cmdCashier.SelectedValue <> -1 Then
                 Dim dtAll As DataTable

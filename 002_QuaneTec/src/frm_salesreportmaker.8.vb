@@ -17,7 +17,7 @@ Partial Public Class frm_salesreportmaker
     Friend WithEvents Col_QRCode As DataGridViewTextBoxColumn
 
 #Region "Private Methods"
-    Private Sub dtpEndDate_CloseUp(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dtpEndDate_CloseUp(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpEndDate.CloseUp
         If CB_ByShift.Checked = True Then
             If cmdCashier.SelectedValue <> -1 Then
                 Dim dtuser As DataTable
@@ -136,7 +136,7 @@ Partial Public Class frm_salesreportmaker
         FillGV_AllMasterInvoice()
     End Sub
 
-    Private Sub dtpEndDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dtpEndDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpEndDate.ValueChanged
         ' While FirstTime is True this handler does nothing, so no lookups or refreshes run before
         ' FirstTime is cleared.
         If Not FirstTime Then
@@ -244,7 +244,7 @@ Partial Public Class frm_salesreportmaker
 
 
     End Sub
-    Private Sub mtbStartDiscount_Validating(ByVal sender As Object, ByVal e As CancelEventArgs)
+    Private Sub mtbStartDiscount_Validating(ByVal sender As Object, ByVal e As CancelEventArgs) Handles mtbStartDiscount.Validating
         ' Val reads only the leading number and returns 0 for text that is not numeric, so such
         ' input passes this check.
         If Val(mtbStartDiscount.Text) > 100 Then
@@ -260,7 +260,7 @@ Partial Public Class frm_salesreportmaker
         FillGV_AllMasterInvoice()
 
     End Sub
-    Private Sub mtbEndDiscount_Validating(ByVal sender As Object, ByVal e As CancelEventArgs)
+    Private Sub mtbEndDiscount_Validating(ByVal sender As Object, ByVal e As CancelEventArgs) Handles mtbEndDiscount.Validating
         ' Same rule as the start discount: values above 100 are cleared and the listings are not
         ' refreshed.
         If Val(mtbEndDiscount.Text) > 100 Then
@@ -274,7 +274,7 @@ Partial Public Class frm_salesreportmaker
         FillGV_AllMasterInvoice()
     End Sub
 
-    Private Sub dtpStartDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dtpStartDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpStartDate.ValueChanged
         If CB_ByShift.Checked = True Then
             ' In shift mode the end date moves one day forward before the cashier's own EndShift
             ' rule, which may move it back to the start date.
@@ -379,7 +379,7 @@ Partial Public Class frm_salesreportmaker
         End If
 
     End Sub
-    Private Sub TabControl1_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub TabControl1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles TabControl1.SelectedIndexChanged
         Dim dt As New DataTable
         dt = SalesReportMaker.dtGetOrderType()
         Dim dr As DataRow = dt.NewRow
@@ -421,7 +421,7 @@ Partial Public Class frm_salesreportmaker
                  "Col_QRCode")
     End Sub
 
-    Private Sub cmdCashier_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdCashier_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdCashier.SelectionChangeCommitted
         If CB_ByShift.Checked = True Then
             If cmdCashier.SelectedValue <> -1 Then
                 Dim dtuser As DataTable

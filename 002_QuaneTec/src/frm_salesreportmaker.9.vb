@@ -313,7 +313,7 @@ Partial Public Class frm_salesreportmaker
         ProgressBar1.Visible = False
     End Sub
 
-    Private Sub Button2_Click(sender As Object, e As EventArgs)
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         If gvAllMasterInvoice.Rows.Count > 0 Then
             ' Uses SlaveInv_No and PosNo as last stored, for example by the batch loop, not the
             ' grid's current row.
@@ -328,7 +328,7 @@ Partial Public Class frm_salesreportmaker
         End If
     End Sub
 
-    Private Sub tbInvoiceID2_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub tbInvoiceID2_KeyDown(sender As Object, e As KeyEventArgs) Handles tbInvoiceID2.KeyDown
         If e.KeyCode = Keys.Enter Then
             If tbInvoiceID.Text.Length > 0 Then
                 CashInvoice = FormatDecimals

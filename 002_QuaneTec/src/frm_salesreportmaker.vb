@@ -179,7 +179,7 @@ Partial Public Class frm_salesreportmaker
 
     End Sub
 
-    Private Sub tbInvoiceID_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs)
+    Private Sub tbInvoiceID_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles tbInvoiceID.KeyDown
         If e.KeyCode = Keys.Return Then
             tbInvoiceID2.Focus()
         End If
@@ -195,21 +195,21 @@ Partial Public Class frm_salesreportmaker
 
     End Sub
 
-    Private Sub tbInvoiceID_KeyUp(sender As Object, e As System.Windows.Forms.KeyEventArgs)
+    Private Sub tbInvoiceID_KeyUp(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles tbInvoiceID.KeyUp
     End Sub
 
-    Private Sub mtbStartDiscount_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub mtbStartDiscount_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles mtbStartDiscount.KeyPress
         numeric_(mtbStartDiscount, e, ValidType.Dob)
     End Sub
 
-    Private Sub mtbStartDiscount_Leave(sender As Object, e As System.EventArgs)
+    Private Sub mtbStartDiscount_Leave(sender As Object, e As System.EventArgs) Handles mtbStartDiscount.Leave
     End Sub
 
-    Private Sub mtbEndDiscount_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub mtbEndDiscount_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles mtbEndDiscount.KeyPress
         numeric_(mtbEndDiscount, e, ValidType.Dob)
     End Sub
 
-    Private Sub mtbEndDiscount_Leave(sender As Object, e As System.EventArgs)
+    Private Sub mtbEndDiscount_Leave(sender As Object, e As System.EventArgs) Handles mtbEndDiscount.Leave
     End Sub
 
     Private Sub btnRefresh_Click(sender As Object, e As System.EventArgs) Handles btn_Refresh.Click
@@ -395,7 +395,7 @@ Partial Public Class frm_salesreportmaker
 
     End Sub
 
-    Private Sub gvAllMasterInvoice_KeyUp(sender As Object, e As System.Windows.Forms.KeyEventArgs)
+    Private Sub gvAllMasterInvoice_KeyUp(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles gvAllMasterInvoice.KeyUp
         Dim TotalAllInvoice As Double
         Dim i As Integer
         ' With one row or none, no key reloads the invoice lines or totals.
@@ -502,7 +502,7 @@ Partial Public Class frm_salesreportmaker
 
     End Sub
 
-    Private Sub tbInvoiceID_TextChanged(sender As Object, e As EventArgs)
+    Private Sub tbInvoiceID_TextChanged(sender As Object, e As EventArgs) Handles tbInvoiceID.TextChanged
 
         If tbInvoiceID.Text.Length > 0 Then
 
@@ -520,7 +520,7 @@ Partial Public Class frm_salesreportmaker
         End If
     End Sub
 
-    Private Sub cmdOrderType_SelectionChangeCommitted(sender As Object, e As EventArgs)
+    Private Sub cmdOrderType_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles cmdOrderType.SelectionChangeCommitted
         txtTotalCost.Text = FormatDecimals
         lblExpenses.Text = FormatDecimals
         lblReceipts.Text = FormatDecimals
