@@ -463,7 +463,7 @@ Partial Public Class frmFrontOffice
         tbBarCode.Focus()
     End Sub
 
-    Private Sub ntnDiscount_Click(sender As Object, e As EventArgs)
+    Private Sub ntnDiscount_Click(sender As Object, e As EventArgs) Handles btn_Discount.Click
         DiscountItems(0, True)
     End Sub
 

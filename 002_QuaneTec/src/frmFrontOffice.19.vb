@@ -27,7 +27,7 @@ Partial Public Class frmFrontOffice
     ''' runs the option picked there. Any exception ends the handler at the outer Catch without a
     ''' message.
     ''' </summary>
-    Private Sub btnSettings_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnSettings_Click(sender As System.Object, e As System.EventArgs) Handles btn_Settings.Click
         Try
             ' In auto repair mode the customer's car has to be chosen before settings open. If
             ' that check fails, nothing else runs.

@@ -24,7 +24,7 @@ Imports CrystalDecisions.Shared
 Partial Public Class frmFrontOffice
     Inherits System.Windows.Forms.Form
 
-    Private Sub btnAllDelete_Click(sender As Object, e As System.EventArgs)
+    Private Sub btnAllDelete_Click(sender As Object, e As System.EventArgs) Handles btn_DeleteAll.Click
 
         ' When a split or merge is in progress the whole handler is skipped and only the barcode
         ' box gets focus.

@@ -620,4 +620,7 @@ Partial Public Class frm_salesreportmaker
         FillGV_AllMasterInvoice()
     End Sub
 
+    Private Sub frm_salesreportmaker_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        VisibleBtn(Me, Me.MdiParent)
+    End Sub
 End Class
