@@ -173,7 +173,7 @@ Partial Public Class Frm_PurchaseGalvazo
 
         POSBuissnes.PrintCrystalReport.PrintTheLastInvoiceBySetting(OrderNumberingMethode, True, PosNo, True, R_ID, CloseTable, False, False, dTotalPrice, False, "", 0, -1)
     End Sub
-    Private Sub btnPrintLastInvoice_Click(sender As Object, e As EventArgs)
+    Private Sub btnPrintLastInvoice_Click(sender As Object, e As EventArgs) Handles btn_PrintLastInvoice.Click
         ' An empty PrintInvoice value means this cashier can open the day's purchases without a
         ' password.
         If dtCashier.Rows(0)("PrintInvoice").ToString.Trim = "" Then

@@ -1013,7 +1013,7 @@ Public Class frm_Login
 
         End If
     End Sub
-    Private Sub btn_KeyBoard_Click(sender As Object, e As EventArgs)
+    Private Sub btn_KeyBoard_Click(sender As Object, e As EventArgs) Handles btn_KeyBoard1.Click
         If oskProcess Is Nothing OrElse oskProcess.HasExited Then
             If oskProcess IsNot Nothing AndAlso oskProcess.HasExited Then
                 oskProcess.Close()

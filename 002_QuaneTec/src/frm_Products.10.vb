@@ -235,7 +235,7 @@ Partial Public Class frm_Products
 
 #Region "Trans Detales and Prices"
 
-    Private Sub Btn_TransQty_Click(sender As Object, e As EventArgs)
+    Private Sub Btn_TransQty_Click(sender As Object, e As EventArgs) Handles Btn_TransQtyStore.Click
         Try
             Dim frm As New Frm_TransQty()
             frm.ShowDialog()

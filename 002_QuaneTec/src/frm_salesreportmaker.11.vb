@@ -299,7 +299,7 @@ Partial Public Class frm_salesreportmaker
     ''' Writes the by-date table as comma-separated text. The last column is skipped, as in the
     ''' Excel export.
     ''' </summary>
-    Private Sub BtnExportByDate_Click(sender As Object, e As EventArgs)
+    Private Sub BtnExportByDate_Click(sender As Object, e As EventArgs) Handles Btn_ExportByDate.Click
         Dim column As DataColumn
         Dim row As DataRow
         If Gv_SalesByDate.Rows.Count = 0 Then

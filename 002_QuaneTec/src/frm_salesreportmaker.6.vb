@@ -173,7 +173,7 @@ Partial Public Class frm_salesreportmaker
 
     End Sub
 
-    Private Sub btnComprehensiveReport_Click(sender As Object, e As EventArgs)
+    Private Sub btnComprehensiveReport_Click(sender As Object, e As EventArgs) Handles btn_ComprehensiveReport.Click
         If gvAllMasterInvoice.Rows.Count > 0 Then
             ' AllowToClick is cleared while the modal viewer is open, so a second click cannot
             ' open another report, and is restored after Dispose.

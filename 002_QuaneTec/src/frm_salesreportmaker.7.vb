@@ -346,7 +346,7 @@ Partial Public Class frm_salesreportmaker
         End If
     End Sub
 
-    Private Sub btnAuntiAnnesReport_Click(sender As Object, e As EventArgs)
+    Private Sub btnAuntiAnnesReport_Click(sender As Object, e As EventArgs) Handles btn_AuntiAnnesReport.Click
         If gvAllMasterInvoice.Rows.Count > 0 Then
             If gvAllMasterInvoice.Rows.Count <= 0 Then
                 Exit Sub
@@ -468,7 +468,7 @@ Partial Public Class frm_salesreportmaker
         FillGV_AllMasterInvoice()
     End Sub
 
-    Private Sub btnLessLimitOfRequest_Click(sender As Object, e As EventArgs)
+    Private Sub btnLessLimitOfRequest_Click(sender As Object, e As EventArgs) Handles btn_LessLimitOfRequest.Click
         If AllowToClick = True Then
             AllowToClick = Not AllowToClick
             Dim FM As New frmCrystal_ReportsViewer()
@@ -486,7 +486,7 @@ Partial Public Class frm_salesreportmaker
     ''' and each exact match of "MASTER" toggles the cost and profit labels. Any further key breaks
     ''' the match until Backspace is pressed.
     ''' </summary>
-    Private Sub btnRelatedItem_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub btnRelatedItem_KeyDown(sender As Object, e As KeyEventArgs) Handles btn_RelatedItem.KeyDown
         If e.KeyCode = Keys.Back Then
             keyDownStrting = ""
         Else
@@ -522,7 +522,7 @@ Partial Public Class frm_salesreportmaker
     ''' keyDownStrting is shared with the other key handler. Here characters follow the keyboard
     ''' state, and a match only ever shows lblValueDiff and never hides it.
     ''' </summary>
-    Private Sub btnDailyReportToSalesProducts_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub btnDailyReportToSalesProducts_KeyDown(sender As Object, e As KeyEventArgs) Handles btn_DailyReportToSalesProducts.KeyDown
         If e.KeyCode = Keys.Back Then
             keyDownStrting = ""
         Else

@@ -161,7 +161,7 @@ Partial Public Class frm_salesreportmaker
 
     End Sub
 
-    Private Sub btnSalesByDay_Click(sender As Object, e As EventArgs)
+    Private Sub btnSalesByDay_Click(sender As Object, e As EventArgs) Handles btn_SalesByDay.Click
 
         ' Settings are reloaded on each click. Index 56 is the printer name. If setting it fails,
         ' the empty Catch leaves the report's own printer.
@@ -216,7 +216,7 @@ Partial Public Class frm_salesreportmaker
 
     End Sub
 
-    Private Sub btnSalesByDate_Click(sender As Object, e As EventArgs)
+    Private Sub btnSalesByDate_Click(sender As Object, e As EventArgs) Handles btn_SalesByDate.Click
         Dim xlApp As New Microsoft.Office.Interop.Excel.Application()
         Dim xlWorkBook As Microsoft.Office.Interop.Excel.Workbook = xlApp.Workbooks.Add()
         Dim xlWorkSheet As Microsoft.Office.Interop.Excel.Worksheet = xlWorkBook.ActiveSheet

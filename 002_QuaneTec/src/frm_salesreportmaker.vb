@@ -217,7 +217,7 @@ Partial Public Class frm_salesreportmaker
         FillGV_AllMasterInvoice()
     End Sub
 
-    Private Sub btnPrintSelectedInvoice_Click(sender As Object, e As System.EventArgs)
+    Private Sub btnPrintSelectedInvoice_Click(sender As Object, e As System.EventArgs) Handles btn_PrintSelectedInvoice1.Click
         ' An empty invoice table makes the button do nothing. Past this check, CurrentRow is used
         ' without its own check.
         If dtAllMasterInvoice.Rows.Count > 0 Then
@@ -250,7 +250,7 @@ Partial Public Class frm_salesreportmaker
 
     End Sub
 
-    Private Sub btnDailyReportTotalSalesByUsers_Click(sender As Object, e As System.EventArgs)
+    Private Sub btnDailyReportTotalSalesByUsers_Click(sender As Object, e As System.EventArgs) Handles btn_DailyReportTotalSalesByUsers.Click
         If gvAllMasterInvoice.Rows.Count > 0 Then
 
             ' Showing the viewer modally keeps the flag off until it is closed.
@@ -270,7 +270,7 @@ Partial Public Class frm_salesreportmaker
 
     End Sub
 
-    Private Sub btnSalesTaxReports_Click(sender As Object, e As System.EventArgs)
+    Private Sub btnSalesTaxReports_Click(sender As Object, e As System.EventArgs) Handles btn_SalesTaxReports.Click
 
 
         arrSetting = programsettings.GetAllSettings(1, compID, LocalBranchNo) 'Get all Programsettings values 
@@ -473,7 +473,7 @@ Partial Public Class frm_salesreportmaker
         End If
     End Sub
 
-    Private Sub btnDailyReportToSalesProducts_Click_1(sender As Object, e As EventArgs)
+    Private Sub btnDailyReportToSalesProducts_Click_1(sender As Object, e As EventArgs) Handles btn_DailyReportToSalesProducts.Click
         If gvAllMasterInvoice.Rows.Count > 0 Then
             If AllowToClick Then
                 AllowToClick = Not AllowToClick
