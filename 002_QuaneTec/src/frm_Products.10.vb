@@ -60,7 +60,7 @@ Partial Public Class frm_Products
 
 #End Region
 
-    Private Sub ChSortByID_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub ChSortByID_CheckedChanged(sender As Object, e As EventArgs) Handles CB_SortByID.CheckedChanged
         Dim ds As DataSet
         Dim ds2 As DataSet
         Dim ds3 As DataSet
@@ -136,7 +136,7 @@ Partial Public Class frm_Products
         End If
     End Sub
 
-    Private Sub ChSortByDes_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub ChSortByDes_CheckedChanged(sender As Object, e As EventArgs) Handles CB_SortByDes.CheckedChanged
         Dim ds As DataSet
         Dim ds2 As DataSet
         Dim ds3 As DataSet

@@ -20,7 +20,7 @@ Partial Public Class frm_salesreportmaker
     ''' the cashier's shift and login records. When unchecked, it resets every range to StartTime
     ''' and EndTime. The grids are then refilled.
     ''' </summary>
-    Private Sub chkByShift_CheckStateChanged(sender As Object, e As EventArgs)
+    Private Sub chkByShift_CheckStateChanged(sender As Object, e As EventArgs) Handles CB_ByShift.CheckStateChanged
         Dim DTShift As DataTable
         Dim DTFirstLogIn As DataTable
         Dim DTLastLogOut As DataTable
