@@ -60,7 +60,7 @@ Partial Public Class frm_Products
 
 #End Region
 
-    Private Sub ChSortByID_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub ChSortByID_CheckedChanged(sender As Object, e As EventArgs) Handles CB_SortByID.CheckedChanged
         Dim ds As DataSet
         Dim ds2 As DataSet
         Dim ds3 As DataSet
@@ -136,7 +136,7 @@ Partial Public Class frm_Products
         End If
     End Sub
 
-    Private Sub ChSortByDes_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub ChSortByDes_CheckedChanged(sender As Object, e As EventArgs) Handles CB_SortByDes.CheckedChanged
         Dim ds As DataSet
         Dim ds2 As DataSet
         Dim ds3 As DataSet
@@ -235,7 +235,7 @@ Partial Public Class frm_Products
 
 #Region "Trans Detales and Prices"
 
-    Private Sub Btn_TransQty_Click(sender As Object, e As EventArgs)
+    Private Sub Btn_TransQty_Click(sender As Object, e As EventArgs) Handles Btn_TransQtyStore.Click
         Try
             Dim frm As New Frm_TransQty()
             frm.ShowDialog()
@@ -245,7 +245,7 @@ Partial Public Class frm_Products
 #End Region
 
 
-    Private Sub btn_AutoGenarateBarcode_Click(sender As Object, e As EventArgs)
+    Private Sub btn_AutoGenarateBarcode_Click(sender As Object, e As EventArgs) Handles btn_AutoGenarateBarcode.Click
 
         If cmbSubCatName.Text = "" Then
 
@@ -341,7 +341,7 @@ Partial Public Class frm_Products
     End Sub
 
 
-    Private Sub btn_BarcodItemM_Click(sender As Object, e As EventArgs)
+    Private Sub btn_BarcodItemM_Click(sender As Object, e As EventArgs) Handles btn_BarcodItemM.Click
         If cmbSubCatName.Text = "" Then
             Dim f As New frm_Msg(SharedFunction.ChangeMessages("PleaseChoosemainCategory"), False, 0)
             f.ShowDialog()
@@ -449,7 +449,7 @@ Partial Public Class frm_Products
         AddBarcode_Arr = New ArrayList
     End Sub
 
-    Private Sub CmbStoreQty_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub CmbStoreQty_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CmbStoreQty.SelectedIndexChanged
         Try
             Dim dt As New DataTable
             If txtP_Barcode.Text <> String.Empty Then

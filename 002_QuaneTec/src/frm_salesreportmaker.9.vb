@@ -20,7 +20,7 @@ Partial Public Class frm_salesreportmaker
     ''' the cashier's shift and login records. When unchecked, it resets every range to StartTime
     ''' and EndTime. The grids are then refilled.
     ''' </summary>
-    Private Sub chkByShift_CheckStateChanged(sender As Object, e As EventArgs)
+    Private Sub chkByShift_CheckStateChanged(sender As Object, e As EventArgs) Handles CB_ByShift.CheckStateChanged
         Dim DTShift As DataTable
         Dim DTFirstLogIn As DataTable
         Dim DTLastLogOut As DataTable
@@ -161,7 +161,7 @@ Partial Public Class frm_salesreportmaker
 
     End Sub
 
-    Private Sub btnSalesByDay_Click(sender As Object, e As EventArgs)
+    Private Sub btnSalesByDay_Click(sender As Object, e As EventArgs) Handles btn_SalesByDay.Click
 
         ' Settings are reloaded on each click. Index 56 is the printer name. If setting it fails,
         ' the empty Catch leaves the report's own printer.
@@ -216,7 +216,7 @@ Partial Public Class frm_salesreportmaker
 
     End Sub
 
-    Private Sub btnSalesByDate_Click(sender As Object, e As EventArgs)
+    Private Sub btnSalesByDate_Click(sender As Object, e As EventArgs) Handles btn_SalesByDate.Click
         Dim xlApp As New Microsoft.Office.Interop.Excel.Application()
         Dim xlWorkBook As Microsoft.Office.Interop.Excel.Workbook = xlApp.Workbooks.Add()
         Dim xlWorkSheet As Microsoft.Office.Interop.Excel.Worksheet = xlWorkBook.ActiveSheet
@@ -313,7 +313,7 @@ Partial Public Class frm_salesreportmaker
         ProgressBar1.Visible = False
     End Sub
 
-    Private Sub Button2_Click(sender As Object, e As EventArgs)
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         If gvAllMasterInvoice.Rows.Count > 0 Then
             ' Uses SlaveInv_No and PosNo as last stored, for example by the batch loop, not the
             ' grid's current row.
@@ -328,7 +328,7 @@ Partial Public Class frm_salesreportmaker
         End If
     End Sub
 
-    Private Sub tbInvoiceID2_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub tbInvoiceID2_KeyDown(sender As Object, e As KeyEventArgs) Handles tbInvoiceID2.KeyDown
         If e.KeyCode = Keys.Enter Then
             If tbInvoiceID.Text.Length > 0 Then
                 CashInvoice = FormatDecimals

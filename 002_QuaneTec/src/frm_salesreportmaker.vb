@@ -179,7 +179,7 @@ Partial Public Class frm_salesreportmaker
 
     End Sub
 
-    Private Sub tbInvoiceID_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs)
+    Private Sub tbInvoiceID_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles tbInvoiceID.KeyDown
         If e.KeyCode = Keys.Return Then
             tbInvoiceID2.Focus()
         End If
@@ -195,21 +195,21 @@ Partial Public Class frm_salesreportmaker
 
     End Sub
 
-    Private Sub tbInvoiceID_KeyUp(sender As Object, e As System.Windows.Forms.KeyEventArgs)
+    Private Sub tbInvoiceID_KeyUp(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles tbInvoiceID.KeyUp
     End Sub
 
-    Private Sub mtbStartDiscount_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub mtbStartDiscount_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles mtbStartDiscount.KeyPress
         numeric_(mtbStartDiscount, e, ValidType.Dob)
     End Sub
 
-    Private Sub mtbStartDiscount_Leave(sender As Object, e As System.EventArgs)
+    Private Sub mtbStartDiscount_Leave(sender As Object, e As System.EventArgs) Handles mtbStartDiscount.Leave
     End Sub
 
-    Private Sub mtbEndDiscount_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub mtbEndDiscount_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles mtbEndDiscount.KeyPress
         numeric_(mtbEndDiscount, e, ValidType.Dob)
     End Sub
 
-    Private Sub mtbEndDiscount_Leave(sender As Object, e As System.EventArgs)
+    Private Sub mtbEndDiscount_Leave(sender As Object, e As System.EventArgs) Handles mtbEndDiscount.Leave
     End Sub
 
     Private Sub btnRefresh_Click(sender As Object, e As System.EventArgs) Handles btn_Refresh.Click
@@ -217,7 +217,7 @@ Partial Public Class frm_salesreportmaker
         FillGV_AllMasterInvoice()
     End Sub
 
-    Private Sub btnPrintSelectedInvoice_Click(sender As Object, e As System.EventArgs)
+    Private Sub btnPrintSelectedInvoice_Click(sender As Object, e As System.EventArgs) Handles btn_PrintSelectedInvoice1.Click
         ' An empty invoice table makes the button do nothing. Past this check, CurrentRow is used
         ' without its own check.
         If dtAllMasterInvoice.Rows.Count > 0 Then
@@ -250,7 +250,7 @@ Partial Public Class frm_salesreportmaker
 
     End Sub
 
-    Private Sub btnDailyReportTotalSalesByUsers_Click(sender As Object, e As System.EventArgs)
+    Private Sub btnDailyReportTotalSalesByUsers_Click(sender As Object, e As System.EventArgs) Handles btn_DailyReportTotalSalesByUsers.Click
         If gvAllMasterInvoice.Rows.Count > 0 Then
 
             ' Showing the viewer modally keeps the flag off until it is closed.
@@ -270,7 +270,7 @@ Partial Public Class frm_salesreportmaker
 
     End Sub
 
-    Private Sub btnSalesTaxReports_Click(sender As Object, e As System.EventArgs)
+    Private Sub btnSalesTaxReports_Click(sender As Object, e As System.EventArgs) Handles btn_SalesTaxReports.Click
 
 
         arrSetting = programsettings.GetAllSettings(1, compID, LocalBranchNo) 'Get all Programsettings values 
@@ -395,7 +395,7 @@ Partial Public Class frm_salesreportmaker
 
     End Sub
 
-    Private Sub gvAllMasterInvoice_KeyUp(sender As Object, e As System.Windows.Forms.KeyEventArgs)
+    Private Sub gvAllMasterInvoice_KeyUp(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles gvAllMasterInvoice.KeyUp
         Dim TotalAllInvoice As Double
         Dim i As Integer
         ' With one row or none, no key reloads the invoice lines or totals.
@@ -473,7 +473,7 @@ Partial Public Class frm_salesreportmaker
         End If
     End Sub
 
-    Private Sub btnDailyReportToSalesProducts_Click_1(sender As Object, e As EventArgs)
+    Private Sub btnDailyReportToSalesProducts_Click_1(sender As Object, e As EventArgs) Handles btn_DailyReportToSalesProducts.Click
         If gvAllMasterInvoice.Rows.Count > 0 Then
             If AllowToClick Then
                 AllowToClick = Not AllowToClick
@@ -502,7 +502,7 @@ Partial Public Class frm_salesreportmaker
 
     End Sub
 
-    Private Sub tbInvoiceID_TextChanged(sender As Object, e As EventArgs)
+    Private Sub tbInvoiceID_TextChanged(sender As Object, e As EventArgs) Handles tbInvoiceID.TextChanged
 
         If tbInvoiceID.Text.Length > 0 Then
 
@@ -520,7 +520,7 @@ Partial Public Class frm_salesreportmaker
         End If
     End Sub
 
-    Private Sub cmdOrderType_SelectionChangeCommitted(sender As Object, e As EventArgs)
+    Private Sub cmdOrderType_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles cmdOrderType.SelectionChangeCommitted
         txtTotalCost.Text = FormatDecimals
         lblExpenses.Text = FormatDecimals
         lblReceipts.Text = FormatDecimals
