@@ -246,7 +246,7 @@ Loop1:
         Debug.Print(lblSubTotal.Text & " " & lblTAXTOTAL.Text & " " & lblDISCUNTTOTAL.Text, btn_Total.Text)
     End Sub
 
-    Private Sub lblDISCUNTTOTAL_TextChanged(sender As Object, e As EventArgs) Handles lblDISCUNTTOTAL.TextChanged
+    Private Sub lblDISCUNTTOTAL_TextChanged(sender As Object, e As EventArgs)
 
         If lblDISCUNTTOTAL.Text.EndsWith(MainCurrency) Then
         Else
@@ -257,7 +257,7 @@ Loop1:
         tbBarCode.Focus()
     End Sub
 
-    Private Sub lblSubTotal_TextChanged(sender As Object, e As EventArgs) Handles lblSubTotal.TextChanged
+    Private Sub lblSubTotal_TextChanged(sender As Object, e As EventArgs)
         If InterfaceLanguage = InterfaceEnglish Then
             ' The total is the subtotal minus the number in the discount label. The currency text
             ' is stripped first, because Val stops at the first non-numeric character. For
