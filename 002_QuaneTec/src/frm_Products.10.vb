@@ -233,6 +233,44 @@ Partial Public Class frm_Products
         End If
     End Sub
 
+    ''' <summary>
+    ''' A click on the stock count's page, outside its fields, goes to the barcode to scan.
+    ''' </summary>
+    Private Sub TabP_StockTaking_Click(sender As Object, e As EventArgs) Handles TabP_StockTaking.Click
+        If txtSearchBarcod.Enabled Then txtSearchBarcod.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' Coming into the label options shows them as last saved (each print saves them).
+    ''' </summary>
+    Private Sub GB_4F6_Enter(sender As Object, e As EventArgs) Handles GB_4F6.Enter
+        fillPrintingSettings()
+    End Sub
+
+    ''' <summary>
+    ''' A click on a cell of the cost or scale list starts editing it, so a price is typed at once.
+    ''' </summary>
+    Private Sub gvCostProduct_CellMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles gvCostProduct.CellMouseClick, gvScaleItem.CellMouseClick
+        If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 Then CType(sender, DataGridView).BeginEdit(True)
+    End Sub
+
+    ''' <summary>
+    ''' A typed value that doesn't fit its column stays in the cell to be corrected, without the
+    ''' grid's own error box.
+    ''' </summary>
+    Private Sub gvCostProduct_DataError(sender As Object, e As DataGridViewDataErrorEventArgs) Handles gvCostProduct.DataError
+        e.Cancel = True
+    End Sub
+
+    ''' <summary>
+    ''' A sale price below the cost, which the card refuses, shows red in the cost list.
+    ''' </summary>
+    Private Sub gvCostProduct_RowPostPaint(sender As Object, e As DataGridViewRowPostPaintEventArgs) Handles gvCostProduct.RowPostPaint
+        Dim row As DataGridViewRow = gvCostProduct.Rows(e.RowIndex)
+        Dim loss As Boolean = Val(Convert.ToString(row.Cells("Col_PCost").Value)) > Val(Convert.ToString(row.Cells("Col_PriceSale1").Value))
+        row.Cells("Col_PriceSale1").Style.BackColor = If(loss, Color.Red, Color.Empty)
+    End Sub
+
 #Region "Trans Detales and Prices"
 
     Private Sub Btn_TransQty_Click(sender As Object, e As EventArgs) Handles Btn_TransQtyStore.Click

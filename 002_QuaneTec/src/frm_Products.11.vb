@@ -55,6 +55,29 @@ Partial Public Class frm_Products
         End If
     End Sub
 
+    ''' <summary>
+    ''' Lists the weighed items of the chosen scale type and sub-category as the export reads them;
+    ''' the refresh button saves the prices edited in the list.
+    ''' </summary>
+    Private Sub btn_Filter_Click(sender As Object, e As EventArgs) Handles btn_Filter.Click
+        dtScaleItem = Product.dtGetScaleItem(CompanyIncludeTax, SalePriceType, IIf(cmbScaleType.SelectedValue Is Nothing, 21, cmbScaleType.SelectedValue), ddl_SubCat.SelectedValue)
+        ScaleItemSubCat = ddl_SubCat.SelectedValue
+        gvScaleItem.DataSource = dtScaleItem
+    End Sub
+
+    ''' <summary>
+    ''' The sub-category that the list of weighed items shows.
+    ''' </summary>
+    Private ScaleItemSubCat As Object
+
+    ''' <summary>
+    ''' A shown list of weighed items follows the chosen sub-category. Its index and its value
+    ''' change together, so the list is read again only for a sub-category that it doesn't show.
+    ''' </summary>
+    Private Sub ddl_SubCat_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ddl_SubCat.SelectedIndexChanged, ddl_SubCat.SelectedValueChanged
+        If gvScaleItem.DataSource IsNot Nothing AndAlso Not Equals(ddl_SubCat.SelectedValue, ScaleItemSubCat) Then btn_Filter_Click(sender, e)
+    End Sub
+
 #End Region
     Private Sub Btn_SupplierCost_Click(sender As Object, e As EventArgs) Handles Btn_SupplierCost.Click
         Dim ifrm As New frmCrystal_ReportsViewer
@@ -236,6 +259,25 @@ Partial Public Class frm_Products
 
         Catch ex As Exception
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Sets each item's quantity again from its start quantity, what was bought of it and what was
+    ''' sold: start 5, bought 3 and sold 2 give 6, whatever the quantity held.
+    ''' </summary>
+    Private Sub Btn_UpdateQtyByPur_Click(sender As Object, e As EventArgs) Handles Btn_UpdateQtyByPur.Click
+        Try
+            For Each row As DataRow In Product.QtyNew(cmbBranches.SelectedValue).Tables(0).Rows
+                Dim dtStart As DataTable = Product.GetStartQtyy(row("P_ID"), CompID, cmbBranches.SelectedValue)
+                Dim qty As Double = Val(dtStart.Rows(0)("P_Start_Qty").ToString) + Val(Product.QtyNew2(row("P_ID")).Tables(0).Rows(0)("QtyIn").ToString) -
+                                    Val(Product.QtyNewOut(row("P_ID")).Tables(0).Rows(0)("QtyOut").ToString)
+                If qty <> Val(row("P_Current_Qnty").ToString) Then Product.UpdateProductQty(row("P_ID"), qty - Val(row("P_Current_Qnty").ToString), CompID, cmbBranches.SelectedValue)
+            Next
+        Catch ex As Exception
+            Call New frm_Msg(ChangeMessages("Updatednotsuccessfullyforallitems"), False, 0).ShowDialog()
+            Exit Sub
+        End Try
+        Call New frm_Msg(ChangeMessages("UpdateSuccessfully"), False, 0).ShowDialog()
     End Sub
 
     Private Sub btn_RunCompare_Click(sender As Object, e As EventArgs) Handles btn_RunCompare.Click

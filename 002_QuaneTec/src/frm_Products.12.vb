@@ -73,6 +73,62 @@ Partial Public Class frm_Products
         ' next save.
         CB_UpdateOld.Checked = False
     End Sub
+    ''' <summary>
+    ''' Saves every item of the cost list, edited or not, the way the save of changes saves the
+    ''' edited ones.
+    ''' </summary>
+    Private Sub Btn_UpdateAll_Click(sender As Object, e As EventArgs) Handles Btn_UpdateAll.Click
+        For i As Integer = 0 To gvCostProduct.Rows.Count - 1
+            gvCostProduct_CellEndEdit(gvCostProduct, New DataGridViewCellEventArgs(0, i))
+        Next
+        btn_SaveChange_Click(sender, e)
+    End Sub
+
+    ''' <summary>
+    ''' The camera's still (capture type 2) becomes the item image as a picked file does.
+    ''' </summary>
+    Private Sub Btn_TakePicture_Click(sender As Object, e As EventArgs) Handles Btn_TakePicture.Click
+        CaptureType = 2
+        TakeFromCamera(IO.Directory.GetCurrentDirectory & "\GifImgs\TakeImage.bmp", "")
+    End Sub
+
+    ''' <summary>
+    ''' The camera's clip (capture type 3) becomes the item image (its small GIF) and the
+    ''' display-screen image (its large one).
+    ''' </summary>
+    Private Sub Btn_TakeClip_Click(sender As Object, e As EventArgs) Handles Btn_TakeClip.Click
+        CaptureType = 3
+        TakeFromCamera(IO.Directory.GetCurrentDirectory & "\GifImgs\ItemImg.gif", IO.Directory.GetCurrentDirectory & "\GifImgs\ItemView.gif")
+    End Sub
+
+    ''' <summary>
+    ''' Shows the camera and takes what it leaves in GifImgs as Btn_SelectLogo takes a picked file:
+    ''' the item image, and the display-screen image when a view file is given or the item has
+    ''' none yet. The save copies them (SaveImageFile); nothing taken leaves the images as they are.
+    ''' </summary>
+    Private Sub TakeFromCamera(ByVal itemFile As String, ByVal viewFile As String)
+        Using frm As New frm_CameraCapture
+            frm.ShowDialog()
+        End Using
+        If Not IO.File.Exists(itemFile) Then
+            CaptureType = 0
+            Exit Sub
+        End If
+        imgType = 1
+        ItemImage = 1
+        Filepath = itemFile
+        Btn_SelectLogo.Tag = itemFile
+        txtLogoPath.Text = filterBarcode(txtP_Barcode) & ".gif"
+        imgItem.Image = New Bitmap(New IO.MemoryStream(IO.File.ReadAllBytes(itemFile)))
+        If viewFile = "" AndAlso txtDisplayScreenPathcc.Text = "" Then viewFile = itemFile
+        If viewFile <> "" Then
+            ViewImage = 1
+            btn_DisplayScreen.Tag = viewFile
+            txtDisplayScreenPathcc.Text = filterBarcode(txtP_Barcode) & IO.Path.GetExtension(viewFile)
+            imgDisplayScreen.Image = New Bitmap(New IO.MemoryStream(IO.File.ReadAllBytes(viewFile)))
+        End If
+    End Sub
+
     Private Sub Btn_SelectLogo_Click(sender As Object, e As EventArgs) Handles Btn_SelectLogo.Click
 
         imgType = 1
@@ -628,6 +684,12 @@ Partial Public Class frm_Products
             ComMainCategories2.Enabled = True
             CB_ComCategories.Enabled = True
         End If
+    End Sub
+    ''' <summary>
+    ''' A shown cost list follows the chosen sub-category, as the stock count follows its own.
+    ''' </summary>
+    Private Sub ComCategories2_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComCategories2.SelectedIndexChanged
+        If CB_ComCategories.Checked AndAlso gvCostProduct.DataSource IsNot Nothing Then Btn_Show_Click(sender, e)
     End Sub
     Private Sub CB_MainCategories2_CheckedChanged(sender As Object, e As EventArgs) Handles CB_MainCategories2.CheckedChanged
         Dim MainCatID As Integer

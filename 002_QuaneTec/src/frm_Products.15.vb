@@ -550,6 +550,17 @@ Partial Public Class frm_Products
     End Sub
 
 
+    ''' <summary>
+    ''' Prints the shelf tag of the shelf-tag option (the price label report) for every item of the
+    ''' ticked sub-category, or of every sub-category, txtQtyPrint copies of each.
+    ''' </summary>
+    Private Sub btn_PrintShilfTag_Click(sender As Object, e As EventArgs) Handles btn_PrintShilfTag.Click
+        POSBuissnes.Product.SubCatID = If(CB_BarcodeSubCat.Checked, CInt(Val(ddl_BarcodeSubCat.SelectedValue)), 0)
+        For Each row As DataRow In POSBuissnes.Product.GetAllProdectNotCreatedbyQty(CompID, cmbBranches.SelectedValue).Rows
+            POSBuissnes.PrintCrystalReport.PriceOfProduct(row("P_ID"), txtQtyPrint.Text, CompID, cmbBranches.SelectedValue)
+        Next
+    End Sub
+
     Private Sub cmbMainCatName_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles cmbMainCatName.SelectionChangeCommitted
 
         ' -1 means nothing is selected, so the sub-category combo is left as is.

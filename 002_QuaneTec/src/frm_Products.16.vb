@@ -17,7 +17,28 @@ Partial Public Class frm_Products
         End If
     End Sub
 
-    Private Sub txtp_Price1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtp_Price1.KeyUp
+    Private Sub txtp_Price1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtp_Price1.KeyUp, txtp_Price2.KeyUp
+    End Sub
+
+    ''' <summary>
+    ''' A price typed by hand starts the next change, so the notice of the last save goes, as it
+    ''' does when a new barcode is left. A price that the code sets leaves it.
+    ''' </summary>
+    Private Sub txtp_Price1_TextChanged(sender As Object, e As EventArgs) Handles txtp_Price1.TextChanged
+        If txtp_Price1.Modified Then
+            lbl_SaveDone.Visible = False
+            lbl_AddAnotherProduct.Visible = False
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Leaving the first price below the cost warns as leaving the cost does; the save then
+    ''' refuses that cost.
+    ''' </summary>
+    Private Sub txtp_Price1_Leave(sender As Object, e As EventArgs) Handles txtp_Price1.Leave
+        If Val(txtCost.Text) > Val(txtp_Price1.Text) Then
+            Call New frm_Msg(ChangeMessages("Costgratherthansaleprice"), False, 0).ShowDialog()
+        End If
     End Sub
 
     Private Sub txtAddQty_KeyPress_1(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
@@ -390,6 +411,39 @@ Partial Public Class frm_Products
             btn_print4f6.Focus()
         End If
     End Sub
+    ''' <summary>
+    ''' Keys typed on the cost list's Show and Excel buttons or on the item-movement button build up
+    ''' a string, and Backspace clears it. Either maintenance code of Branchs shows the maintenance
+    ''' buttons that the load hides.
+    ''' </summary>
+    Private Sub Btn_Show_KeyDown(sender As Object, e As KeyEventArgs) Handles Btn_Show.KeyDown, btn_ExportToExcel2.KeyDown, btn_RunRpt.KeyDown
+        If e.KeyCode = Keys.Back Then
+            keyDownStrting = ""
+        Else
+            keyDownStrting &= Convert.ToChar(e.KeyValue)
+        End If
+        If keyDownStrting.Trim.ToUpper = Branchs.DownloadFromServer Or keyDownStrting.Trim.ToUpper = Branchs.DownloadFromServer2 Then
+            btn_DeleteZeroQuantity.Visible = True
+            btn_DeleteZeroCost.Visible = True
+            Btn_EditPriceByCost.Visible = True
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Enter on the stock count's barcode goes on to its quantity, and Enter on the quantity adds
+    ''' the count, as the Add button does.
+    ''' </summary>
+    Private Sub txtSearchBarcod_KeyDown(sender As Object, e As KeyEventArgs) Handles txtSearchBarcod.KeyDown
+        If e.KeyData = Keys.Enter Then
+            txtCurrentQuantity.Focus()
+        End If
+    End Sub
+    Private Sub txtCurrentQuantity_KeyDown(sender As Object, e As KeyEventArgs) Handles txtCurrentQuantity.KeyDown
+        If e.KeyData = Keys.Enter Then
+            btn_Add_Click(sender, e)
+        End If
+    End Sub
+
     Private Sub btn_print4f6_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles btn_print4f6.KeyDown
         If e.KeyData = Keys.Enter Then
             ' Closes the Enter ring: the last label option returns to the product number. Focus

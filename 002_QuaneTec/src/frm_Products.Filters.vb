@@ -1,10 +1,14 @@
 Partial Public Class frm_Products
     ''' <summary>
-    ''' A new main category refills the sub-categories (when their box is ticked) and the stock
-    ''' count, as ticking the sub-category box does.
+    ''' A new main category refills the stock count, as ticking the sub-category box does: while
+    ''' that box is ticked the change of index does it with the sub-categories of the new main
+    ''' category, else the user's choice does it, so a choice runs it once.
     ''' </summary>
     Private Sub ComMainCategories_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles ComMainCategories.SelectionChangeCommitted
-        CB_Categories_CheckedChanged(sender, e)
+        If Not CB_Categories.Checked Then CB_Categories_CheckedChanged(sender, e)
+    End Sub
+    Private Sub ComMainCategories_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComMainCategories.SelectedIndexChanged
+        If CB_Categories.Checked Then CB_Categories_CheckedChanged(sender, e)
     End Sub
 
     ''' <summary>
