@@ -1026,6 +1026,9 @@ Partial Class frm_Products
         'TabControlProducts
         '
         resources.ApplyResources(Me.TabControlProducts, "TabControlProducts")
+        ' The pages name image keys; Mono's TabPage looks a key up in its TabControl's image list and
+        ' fails when there is none, so the tabs get an empty one.
+        Me.TabControlProducts.ImageList = New System.Windows.Forms.ImageList()
         Me.TabControlProducts.Controls.Add(Me.TabP_MainInfo)
         Me.TabControlProducts.Controls.Add(Me.TabP_Details)
         Me.TabControlProducts.Controls.Add(Me.TabP_ItemBalance)

@@ -13,9 +13,11 @@ Partial Public Class frm_Products
 
     ''' <summary>
     ''' The listing of all materials follows the chosen sub-category and store; a count typed in by
-    ''' hand is left as it is.
+    ''' hand is left as it is. The sub-category filters only while its box is ticked; unticked,
+    ''' FillItem refills this list itself, and following that change would call it without end.
     ''' </summary>
     Private Sub ComCategories_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComCategories.SelectedIndexChanged, cmbAllStores.SelectionChangeCommitted
+        If sender Is ComCategories AndAlso Not CB_Categories.Checked Then Exit Sub
         If CB_Inventoryofallmaterials.Checked Then FillItem()
     End Sub
 

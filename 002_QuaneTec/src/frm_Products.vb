@@ -331,10 +331,10 @@ Partial Public Class frm_Products
     Private P_Cat_No2 As Integer
     Private BCheckInMulte As Boolean
     ''' <summary>
-    ''' In Visual Basic one As clause applies to every name in the list, so dtAlterSave and
-    ''' dtAntiSave are both DataTable. Both start as Nothing.
+    ''' The alternate and anti items chosen for the item on the card, empty until some are chosen
+    ''' (the save and the choosers read their rows).
     ''' </summary>
-    Private dtAlterSave, dtAntiSave As DataTable
+    Private dtAlterSave As New DataTable, dtAntiSave As New DataTable
     Private keyDownStrting As String
 #End Region
 
