@@ -1835,6 +1835,8 @@ Public Class frm_Login
                         Exit Sub
                     End If
                 End If
+                ' The settings of this computer (its point's branch), which the label printing options read.
+                POSDataAccess.GlobalData.LoadAllData(CompID, GetComputerName())
                 arrsetting = Get_ProgramSettings()
                 If arrsetting(151) = False Then
                     cmdUsersName.DropDownStyle = ComboBoxStyle.DropDownList
