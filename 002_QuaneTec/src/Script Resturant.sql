@@ -1278,7 +1278,7 @@ CREATE TABLE [dbo].[Products] (
     [P_Unit_No] int NULL DEFAULT 0,
     [P_Cat_No] int NULL DEFAULT 0,
     [P_Store_No] int NULL DEFAULT 0,
-    [P_Tax] float NULL DEFAULT 0,
+    [P_Tax] int NULL DEFAULT 0,
     [P_Price1] float NULL DEFAULT 0,
     [P_Price2] float NULL DEFAULT 0,
     [P_Price3] float NULL DEFAULT 0,
@@ -2762,7 +2762,8 @@ GO
 CREATE PROCEDURE [dbo].[SP_SelectAll_UnitInformations]
 AS
 BEGIN
-    SELECT * FROM [Units] ORDER BY Unit_ID;
+    -- FillUnitCombo reads the ID and the two names by position.
+    SELECT Unit_ID, Unit_ADesc, Unit_EDesc FROM [Units] ORDER BY Unit_ID;
 END
 
 GO
@@ -4016,7 +4017,10 @@ GO
 CREATE PROCEDURE [dbo].[SP_Select_SubCategoryInformations_ByMainCatID] @CompID int = NULL, @BranchID int = NULL, @CatNo int = NULL
 AS
 BEGIN
-    SELECT * FROM SubCategories WHERE MainCategory_ID = @CatNo AND CompID = @CompID AND BranchID = @BranchID ORDER BY Sub_Cat_ID;
+    -- The ID and the two names come first: FillSubCategoryCombo and the product tree read them by position.
+    SELECT Sub_Cat_ID, Sub_Cat_ADesc, Sub_Cat_EDesc, Cat_No, MainCategory_ID, Cat_EDesc, IsCombo, IsVisible, IsVisibleInPurchases, Sub_Cat_Image,
+           Sub_Cat_Printer, Secondary_Printer, NumberOfPrint, ScreenNo, ShowOrderType, FromTime, ToTime, CompID, BranchID
+    FROM SubCategories WHERE MainCategory_ID = @CatNo AND CompID = @CompID AND BranchID = @BranchID ORDER BY Sub_Cat_ID;
 END
 GO
 CREATE PROCEDURE [dbo].[SP_GetLastSrl_SubCategory] @subCatID int = NULL OUTPUT, @CompID int = NULL, @BranchID int = NULL
@@ -4154,8 +4158,9 @@ BEGIN
         UPDATE Tax SET TaxARDesc = @TaxARDesc, TAXEnDesc = @TAXEnDesc, Tax_Value = @Tax_Value, NORSANIAActive = @CBISActive WHERE Tax_ID = @Tax_ID;
         RETURN 0;
     END
+    -- FillTaxValueCombos reads the ID and the rate (the shown text the card's prices use) by position.
     IF @Type = N'SelectIsVisable'
-        SELECT * FROM Tax WHERE NORSANIAActive = 1 ORDER BY Tax_ID;
+        SELECT Tax_ID, Tax_Value, TaxARDesc, TAXEnDesc, NORSANIAActive FROM Tax WHERE NORSANIAActive = 1 ORDER BY Tax_ID;
     ELSE
         SELECT * FROM Tax ORDER BY Tax_ID;
     RETURN 0;
@@ -4238,7 +4243,10 @@ GO
 CREATE PROCEDURE [dbo].[SP_SelectAll_SupplierInformations] @CompID int = NULL, @BranchID int = NULL, @SupType int = NULL
 AS
 BEGIN
-    SELECT * FROM Suppliers WHERE CompID = @CompID AND BranchID = @BranchID ORDER BY Sup_ID;
+    -- FillSupplierCombo reads the ID and the name by position.
+    SELECT Sup_ID, Sup_Name, Sup_Address, Sup_Phone1, Sup_Phone2, Sup_Fax, Sup_Email, Notes, Contact_Name, Contact_SSN, Contact_Mobile, Contact_Email,
+           Sup_UnderTax, Sup_TaxNumber, DebtRoof, DebtCount, ShowUnbiddenValue, Acc, CompID, BranchID
+    FROM Suppliers WHERE CompID = @CompID AND BranchID = @BranchID ORDER BY Sup_ID;
 END
 GO
 CREATE PROCEDURE [dbo].[SP_CheckOffersChild] @OfferID int = NULL

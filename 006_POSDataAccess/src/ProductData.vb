@@ -78,9 +78,9 @@ Partial Public Class ProductData
         cmd.Parameters.AddWithValue("@Deducted_expense", DeductedExpense)
         cmd.Parameters.AddWithValue("@EBT", EBT)
         cmd.Parameters.AddWithValue("@RequestID", RequestID)
-        ' A date left blank arrives as the literal mask text "   /   /" and is stored as NULL. Any
-        ' other text goes through CDate, which reads it in the current culture.
-        If DateDayCount = "   /   /" Then
+        ' A date left blank (the mask's literals alone, or no text where the box has no mask) is
+        ' stored as NULL. Any other text goes through CDate, which reads it in the current culture.
+        If DateDayCount.Replace("/", "").Trim = "" Then
             cmd.Parameters.AddWithValue("@DateValidPeriod", DBNull.Value)
         Else
             ' This conversion runs before the Try. Text that CDate cannot read throws to the
@@ -201,7 +201,7 @@ Partial Public Class ProductData
         cmd.Parameters.AddWithValue("@Deducted_expense", Deducted_expense)
         ' Same blank-date rule as the insert. A CDate failure here is also outside the Try and is
         ' thrown, not returned as False.
-        If DateDayCount = "   /   /" Then
+        If DateDayCount.Replace("/", "").Trim = "" Then
             cmd.Parameters.AddWithValue("@DateValidPeriod", DBNull.Value)
         Else
             cmd.Parameters.AddWithValue("@DateValidPeriod", CDate(DateDayCount).ToString("MM/dd/yyyy"))
