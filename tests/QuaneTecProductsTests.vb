@@ -1,0 +1,92 @@
+Imports System.IO
+Imports POSBuissnes
+Imports QuaneTec
+
+' The product card (frm_Products) on the wizard's database, shown modeless and driven through its
+' own buttons and handlers.
+<Collection("WizardDatabase")>
+Public Class QuaneTecProductsTests
+    Private ReadOnly db As WizardDatabase
+
+    Public Sub New(db As WizardDatabase)
+        Me.db = db
+        Directory.SetCurrentDirectory(db.Folder)
+        PrintCrystalReport.r_CompID = 1
+        PrintCrystalReport.r_BranchID = 1
+        ' The company, branch and settings of this computer, as the login sets them.
+        User._CompID = 1
+        User._BranchID = 1
+        POSDataAccess.GlobalData.LoadAllData(1, Net.Dns.GetHostName())
+    End Sub
+
+    Private Sub Category(ByVal mainId As Integer, ByVal subId As Integer, ByVal name As String)
+        db.Scalar("IF NOT EXISTS (SELECT 1 FROM MainCategories WHERE Cat_ID = " & mainId & ") INSERT INTO MainCategories (Cat_ID, Cat_ADesc, Cat_EDesc, CompID, BranchID) VALUES (" & mainId & ", 'Main " & mainId & "', 'Main " & mainId & "', 1, 1)")
+        db.Scalar("INSERT INTO SubCategories (Sub_Cat_ID, Sub_Cat_ADesc, Sub_Cat_EDesc, Cat_No, MainCategory_ID, CompID, BranchID) VALUES (" & subId & ", '" & name & "', '" & name & "', " & mainId & ", " & mainId & ", 1, 1)")
+    End Sub
+
+    ' A new item with its category and prices is saved from the card and read back by its barcode.
+    <Fact>
+    Public Sub ItemSavedFromTheCardIsReadBack()
+        Category(701, 7011, "Spices")
+        Dim name As String = Nothing, subCat As Object = Nothing
+        OnSta(Sub()
+                  Using card As New frm_Products
+                      card.Show()
+                      card.btn_StripNew.PerformClick()
+                      card.txtP_Barcode.Text = "7010001"
+                      card.txtP_AName.Text = "Cardamom"
+                      card.cmbMainCatName.SelectedValue = 701
+                      CallPrivate(card, "cmbMainCatName_SelectionChangeCommitted", card.cmbMainCatName, EventArgs.Empty)
+                      card.cmbSubCatName.SelectedValue = 7011
+                      card.txtCost.Text = "4"
+                      card.txtp_Price1.Text = "11.5"
+                      card.txtp_Price2.Text = "10"
+                      WhenOpen(Of frm_Msg)(Sub(m) m.Close())
+                      card.btn_StripSave.PerformClick()
+                      CallPrivate(card, "GetProductInformations", "7010001", "", True)
+                      name = card.txtP_AName.Text
+                      subCat = card.cmbSubCatName.SelectedValue
+                  End Using
+              End Sub)
+        Assert.Equal(11.5, CDbl(db.Scalar("SELECT P_Price1 FROM Products WHERE P_Barcode = '7010001'")))
+        Assert.Equal("Cardamom", name)
+        Assert.Equal(7011, CInt(subCat))
+    End Sub
+
+    ' Choosing a main category for the stock count lists only its sub-categories.
+    <Fact>
+    Public Sub MainCategoryChoiceFillsItsSubCategories()
+        Category(702, 7021, "Flour")
+        Category(703, 7031, "Rice")
+        Dim listed As New List(Of String)
+        OnSta(Sub()
+                  Using card As New frm_Products
+                      card.Show()
+                      card.CB_Inventoryofallmaterials.Checked = True
+                      card.CB_MainCategories.Checked = True
+                      card.CB_Categories.Checked = True
+                      card.ComMainCategories.SelectedValue = 703
+                      For Each item In card.ComCategories.Items
+                          listed.Add(card.ComCategories.GetItemText(item))
+                      Next
+                  End Using
+              End Sub)
+        Assert.Equal({"Rice"}, listed.ToArray())
+    End Sub
+
+    ' Quantities by purchases: start 5, bought 3 and sold 2 give 6, whatever the quantity held.
+    <Fact>
+    Public Sub QuantityIsSetAgainFromStartPurchasesAndSales()
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_Start_Qty, P_Current_Qnty, CompID, BranchID) VALUES ('7040001', '7040001', 'Salt', 'Salt', 5, 40, 1, 1)")
+        db.Scalar("INSERT INTO SlavePurchase (Purchase_No, Item_Barcode, Qty, CompID, BranchID) VALUES (704, '7040001', 3, 1, 1)")
+        db.Scalar("INSERT INTO SlaveInv (Inv_No, Item_Barcode, Qty, CompID, BranchNo) VALUES (704, '7040001', 2, 1, 1)")
+        OnSta(Sub()
+                  Using card As New frm_Products
+                      card.Show()
+                      WhenOpen(Of frm_Msg)(Sub(m) m.Close())
+                      CallPrivate(card, "Btn_UpdateQtyByPur_Click", card.Btn_UpdateQtyByPur, EventArgs.Empty)
+                  End Using
+              End Sub)
+        Assert.Equal(6, CInt(db.Scalar("SELECT P_Current_Qnty FROM Products WHERE P_ID = '7040001'")))
+    End Sub
+End Class
