@@ -2680,6 +2680,8 @@ BEGIN
     VALUES (1, @i, N'Setting ' + CAST(@i AS nvarchar(10)), N'0', NULL, 1, 1);
     SET @i = @i + 1;
 END
+-- The gift-voucher validity (114) and the return period (130) are day counts of 1 to 365.
+UPDATE SettingsProgram SET Status = N'1' WHERE ID IN (114, 130);
 INSERT INTO PaymentsTypes (Pymnt_Type_ID, ADesc, EDesc) VALUES
  (1, N'نقدي', N'Cash'), (2, N'نقدي 2', N'Cash 2'), (3, N'فيزا', N'Visa'), (4, N'ماستر', N'Master'),
  (5, N'شيك', N'Cheque'), (6, N'قسيمة هدية', N'Gift'), (7, N'آجل', N'Credit'), (8, N'متعدد', N'Multi'),

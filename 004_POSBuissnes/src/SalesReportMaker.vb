@@ -59,7 +59,7 @@ Public Class SalesReportMaker
         Return SalesReportMakerDataAcces.dtAllPaymentsTypesInformation()
     End Function
     Public Shared Function dtAllPointInformation() As DataTable
-        Return SalesReportMakerDataAcces.dtAllPointInformation(PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
+        Return SalesReportMaker_CustomerCarsDataAcces.dtAllPointInformation()
     End Function
     Public Shared Function dtAllProductsInformation(ByVal CompID As Integer, ByVal BranchID As Integer, Optional GroupID As Integer = -1) As DataTable
         Return SalesReportMakerDataAcces.dtAllProductsInformation(CompID, BranchID, GroupID)

@@ -1,0 +1,69 @@
+Imports System.IO
+Imports POSBuissnes
+Imports QuaneTec
+
+' The first-run wizard and the login, through 002's own screens.
+<Collection("WizardDatabase")>
+Public Class QuaneTecWizardTests
+    Private ReadOnly db As WizardDatabase
+
+    Public Sub New(db As WizardDatabase)
+        Me.db = db
+    End Sub
+
+    ' The database step creates the database on the server that the wizard names (the SQL Server
+    ' stand-in on this machine's default port), writes Cs.txt with the program's own encryption and
+    ' goes on to the point step, which lists the point it added, then to the company step.
+    <Fact>
+    Public Sub DatabaseStepCreatesTheDatabaseAndGoesOnToThePointAndCompanySteps()
+        Dim folder = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+        Dim name = "Wizard" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Directory.CreateDirectory(folder)
+        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Script Resturant.sql"), Path.Combine(folder, "Script Resturant.sql"))
+        Dim points As Integer = -1
+        Dim company As String = Nothing
+        Try
+            Directory.SetCurrentDirectory(folder)
+            Screens.OnSta(Sub()
+                              Using back As New Form, dbStep As New frm_DbName(back)
+                                  Screens.WhenOpen(Of Frm_SuperMarketSettings)(Sub(s)
+                                                                                   points = Screens.Find(Of ComboBox)(s, "cmdPoints").Items.Count
+                                                                                   Screens.Press(s, "btn_Next")
+                                                                               End Sub)
+                                  Screens.WhenOpen(Of frm_CompanyInfoSetting)(Sub(c)
+                                                                                  company = Screens.Find(Of TextBox)(c, "txtCompAName").Text
+                                                                                  c.Hide()
+                                                                              End Sub)
+                                  dbStep.Show()
+                                  Screens.Find(Of TextBox)(dbStep, "txt_DBName").Text = name
+                                  Screens.Press(dbStep, "btn_Next")
+                              End Using
+                          End Sub)
+            Assert.Contains("Initial Catalog=" & name & ";", POSDataAccess.SharedModule.Decrypt(File.ReadAllText(Path.Combine(folder, "Cs.txt"))))
+            Assert.Equal(1, points)
+            Assert.Equal("admin", POSDataAccess.UserData.SelectAll_UserInformations(1, 1).Tables(0).Rows(0)("User_Login_Name"))
+            Assert.Equal(Branchs.GetBranchsInformations_ByID(1, 1).Rows(0)("BranchNote").ToString(), company)
+        Finally
+            Directory.SetCurrentDirectory(db.Folder)
+        End Try
+    End Sub
+
+    ' Checking in records the day's start once; a second check-in the same day records nothing
+    ' until the user has checked out.
+    <Fact>
+    Public Sub CheckInIsRecordedOnceUntilTheUserChecksOut()
+        db.InFolder(Sub() Screens.OnSta(Sub()
+                                            GetType(frm_Login).Assembly.GetType("QuaneTec.modGame").GetField("DisplayMessagesMethod").SetValue(Nothing, CShort(1))
+                                            Dim admin = User.GetUserInformations_ByIDAndPassword(1, "1", 1, 1).Tables(0)
+                                            Using login As New frm_Login
+                                                Screens.CallPrivate(login, "RecordingUserCheckInOut", admin, frm_Login.enTypeChecked.checkIn)
+                                                Screens.CallPrivate(login, "RecordingUserCheckInOut", admin, frm_Login.enTypeChecked.checkIn)
+                                                Assert.Equal(1, CInt(db.Scalar("SELECT COUNT(*) FROM DailyWork WHERE User_ID = 1 AND Check_Out IS NULL")))
+                                                Screens.CallPrivate(login, "RecordingUserCheckInOut", admin, frm_Login.enTypeChecked.checkOut)
+                                                Screens.CallPrivate(login, "RecordingUserCheckInOut", admin, frm_Login.enTypeChecked.checkIn)
+                                            End Using
+                                        End Sub))
+        Assert.Equal(2, CInt(db.Scalar("SELECT COUNT(*) FROM DailyWork WHERE User_ID = 1")))
+        Assert.Equal(1, CInt(db.Scalar("SELECT COUNT(*) FROM DailyWork WHERE User_ID = 1 AND Check_Out IS NULL")))
+    End Sub
+End Class
