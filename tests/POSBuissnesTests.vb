@@ -112,7 +112,7 @@ Public Class POSBuissnesTests
         Dim spool = IO.Path.Combine(fx.Folder, "spool")
         Environment.SetEnvironmentVariable("POS_SPOOL", spool)
         Exec("IF NOT EXISTS (SELECT 1 FROM Points_Informations WHERE Point_ID = 1) INSERT INTO Points_Informations (Point_ID) VALUES (1); " &
-             "INSERT INTO Company_Informations (Comp_ID, Comp_AName, Comp_EName, Comp_UnderTax) VALUES (1, N'متجر', N'Corner shop', 1); " &
+             "UPDATE Company_Informations SET Comp_AName = N'متجر', Comp_EName = N'Corner shop', Comp_UnderTax = 1 WHERE Comp_ID = 1; " &
              "INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_Price1, P_Unit_No, CompID, BranchID) VALUES (3001, N'3001', N'عصير', N'Juice', 2, 1, 1, 1)")
         fx.InFolder(Sub()
                         Dim inv As New Invoice With {.iCompany_No = 1, .iBranch_No = 1, .iCashier_No = 1}

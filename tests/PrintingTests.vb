@@ -27,7 +27,7 @@ Public Class ReportPrintingTests
     Public Sub GiftVoucherSlipCarriesTheLastVoucherAndItsExpiry()
         Dim spool = NewSpool()
         fx.InFolder(Sub()
-                        Using con As New SqlConnection(POSDataAccess.SharedModule.ConStr(False)), cmd As New SqlCommand("INSERT INTO Company_Informations (Comp_ID, Comp_EName) VALUES (1, @name)", con)
+                        Using con As New SqlConnection(POSDataAccess.SharedModule.ConStr(False)), cmd As New SqlCommand("UPDATE Company_Informations SET Comp_EName = @name WHERE Comp_ID = 1", con)
                             cmd.Parameters.AddWithValue("@name", "Corner Cafe")
                             con.Open()
                             cmd.ExecuteNonQuery()

@@ -13,7 +13,8 @@ Public Class QuaneTecWizardTests
 
     ' The database step creates the database on the server that the wizard names (the SQL Server
     ' stand-in on this machine's default port), writes Cs.txt with the program's own encryption and
-    ' goes on to the point step, which lists the point it added, then to the company step.
+    ' goes on to the point step, which lists the point it added, then to the company step, which
+    ' saves company 1 before the Excel import.
     <Fact>
     Public Sub DatabaseStepCreatesTheDatabaseAndGoesOnToThePointAndCompanySteps()
         Dim folder = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
@@ -32,8 +33,9 @@ Public Class QuaneTecWizardTests
                                                                                End Sub)
                                   Screens.WhenOpen(Of frm_CompanyInfoSetting)(Sub(c)
                                                                                   company = Screens.Find(Of TextBox)(c, "txtCompAName").Text
-                                                                                  c.Hide()
+                                                                                  Screens.Press(c, "btn_Next")
                                                                               End Sub)
+                                  Screens.WhenOpen(Of Frm_ImportExcel)(Sub(x) x.Hide())
                                   dbStep.Show()
                                   Screens.Find(Of TextBox)(dbStep, "txt_DBName").Text = name
                                   Screens.Press(dbStep, "btn_Next")
@@ -43,6 +45,7 @@ Public Class QuaneTecWizardTests
             Assert.Equal(1, points)
             Assert.Equal("admin", POSDataAccess.UserData.SelectAll_UserInformations(1, 1).Tables(0).Rows(0)("User_Login_Name"))
             Assert.Equal(Branchs.GetBranchsInformations_ByID(1, 1).Rows(0)("BranchNote").ToString(), company)
+            Assert.Equal(company, POSBuissnes.Company.GetAll_CompanyInformations().Tables(0).Rows(0)("Comp_AName"))
         Finally
             Directory.SetCurrentDirectory(db.Folder)
         End Try

@@ -387,29 +387,30 @@ CREATE TABLE [dbo].[Combo_Items] (
     [RowIndex] int NULL DEFAULT 0
 );
 GO
+-- In the order of CompanyData's insert: the screens read Comp_UnderTax as column 10.
 CREATE TABLE [dbo].[Company_Informations] (
-    [BranchNote] nvarchar(255) NULL,
-    [Comp_Address] nvarchar(255) NULL,
-    [Comp_AName] nvarchar(255) NULL,
-    [Comp_Email] nvarchar(255) NULL,
-    [Comp_EName] nvarchar(255) NULL,
-    [Comp_Fax] nvarchar(255) NULL,
     [Comp_ID] int NULL DEFAULT 0,
-    [Comp_Logo] varbinary(max) NULL,
-    [Comp_Logos] varbinary(max) NULL,
-    [Comp_Phone] nvarchar(255) NULL,
+    [Comp_AName] nvarchar(255) NULL,
+    [Comp_EName] nvarchar(255) NULL,
     [Comp_ShortName] nvarchar(255) NULL,
-    [Comp_UnderTax] bit NULL DEFAULT 0,
+    [Comp_Address] nvarchar(255) NULL,
+    [Comp_Phone] nvarchar(255) NULL,
+    [Comp_Fax] nvarchar(255) NULL,
     [Comp_Website] nvarchar(255) NULL,
-    [CompanyNote] nvarchar(255) NULL,
-    [ExpirationMaintenanceDate] datetime NULL,
-    [IncomeSourceSequence] nvarchar(255) NULL,
-    [Report_Footer] nvarchar(255) NULL,
-    [Report_Header] nvarchar(255) NULL,
-    [Service_Percent] float NULL DEFAULT 0,
-    [Start_WorkDate] datetime NULL,
-    [Tax_Date] datetime NULL,
+    [Comp_Email] nvarchar(255) NULL,
+    [Comp_Logo] varbinary(max) NULL,
+    [Comp_UnderTax] bit NULL DEFAULT 0,
     [Tax_Number] nvarchar(255) NULL,
+    [Tax_Date] datetime NULL,
+    [Start_WorkDate] datetime NULL,
+    [Report_Header] nvarchar(255) NULL,
+    [Report_Footer] nvarchar(255) NULL,
+    [Service_Percent] float NULL DEFAULT 0,
+    [ExpirationMaintenanceDate] datetime NULL,
+    [CompanyNote] nvarchar(255) NULL,
+    [BranchNote] nvarchar(255) NULL,
+    [IncomeSourceSequence] nvarchar(255) NULL,
+    [Comp_Logos] varbinary(max) NULL,
     [CompID] int NULL DEFAULT 1,
     [BranchID] int NULL DEFAULT 1
 );
@@ -2682,6 +2683,8 @@ BEGIN
 END
 -- The gift-voucher validity (114) and the return period (130) are day counts of 1 to 365.
 UPDATE SettingsProgram SET Status = N'1' WHERE ID IN (114, 130);
+-- Company 1, which the wizard's company step updates and the reports join to their rows.
+INSERT INTO Company_Informations (Comp_ID, CompID, BranchID) VALUES (1, 1, 1);
 INSERT INTO PaymentsTypes (Pymnt_Type_ID, ADesc, EDesc) VALUES
  (1, N'نقدي', N'Cash'), (2, N'نقدي 2', N'Cash 2'), (3, N'فيزا', N'Visa'), (4, N'ماستر', N'Master'),
  (5, N'شيك', N'Cheque'), (6, N'قسيمة هدية', N'Gift'), (7, N'آجل', N'Credit'), (8, N'متعدد', N'Multi'),
