@@ -299,4 +299,359 @@ Partial Public Class frmPayment2
         DtMultiPayment.Columns.Add("isdebit", GetType(Boolean))
         DtMultiPayment.Columns.Add("IsPaid", GetType(Boolean))
     End Sub
+    Private Sub frmPayment2_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ChangeLanguage(Me)
+        arrSetting = programsettings.GetAllSettings(PointNumber, CompID, LocalBranchNo)
+        FillCardSetting()
+        ' The ways a sale is paid here; the first row (2) is cash, which alone may be over-paid.
+        cmbcreditCardType.DisplayMember = If(InterfaceLanguage = InterfaceArabic, "ADesc", "EDesc")
+        cmbcreditCardType.ValueMember = "Pymnt_Type_ID"
+        cmbcreditCardType.DataSource = Rest.dtAllPaymentsTypesMulti
+        ' With EBT the amount to pay leaves out the EBT share, as on the multi-payment screen.
+        If _CustEBT Then
+            Total.Text = (TotalInvWithoutTax - TotalEBTWithoutTax).ToString("0.00")
+            lbl_TotalEBT.Text = TotalEBTWithoutTax.ToString("0.00")
+        Else
+            Total.Text = TotalInvWithTax.ToString("0.00")
+            lbl_TotalEBT.Text = TotalEBTWithTax.ToString("0.00")
+        End If
+        Txt_payment.Text = Total.Text
+        Txt_payment.Tag = Total.Text
+        Change.Text = "0.00"
+        lbl_CustomerName.Text = CusName
+        cmdCustomer.DataSource = Customer.GetAll_CustomerInformations(CompID, LocalBranchNo).Tables(0)
+        cmdCustomer.DisplayMember = "Cust_Name"
+        cmdCustomer.ValueMember = "Cust_ID"
+        cmdCustomer.SelectedValue = SelectedValueCustomerCombo
+        cmbDriver.DataSource = User.GetAll_Drivers(LocalBranchNo, CompID).Tables(0)
+        cmbDriver.DisplayMember = "User_Full_Name"
+        cmbDriver.ValueMember = "Users_ID"
+        iOrder_Type_No = enmOrderType.Takeaway
+        If FromTable Then
+            RB_Table.Checked = True
+        ElseIf SelectDelavery Then
+            RB_Delivery.Checked = True
+        End If
+        ShowDriver(RB_Delivery2.Checked Or RB_DeleviryPend.Checked)
+        ShowOptionBoxes(sender, e)
+        ' A reservation closed from the table diagram is paid in full at once.
+        If bCloseTheInvoiceAutomaticForTableReservation = True Then
+            btnDone_Click(sender, e)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The extra buttons show according to the modGame permission flags.
+    ''' </summary>
+    Private Sub frmPayment2_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+        btn_Sample.Visible = AllowSampleOperation
+        btn_Wasted.Visible = AllowWastedOperation
+        btn_StaffMeals.Visible = AllowStaffOperation
+        btn_ReturnsProduct.Visible = AllowReturnProductOperation
+        Txt_payment.SelectAll()
+        Txt_payment.Focus()
+    End Sub
+
+    Private Sub frmPayment2_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        TimerDelay.Stop()
+        TimerCards.Stop()
+    End Sub
+
+    ''' <summary>
+    ''' Pays what is still in the amount box with the chosen way, then closes the invoice when
+    ''' nothing is left to pay.
+    ''' </summary>
+    Private Sub btnDone_Click(sender As Object, e As EventArgs) Handles btnDone.Click
+        If Val(Txt_payment.Tag) > 0 Then
+            Dim nRows As Integer = If(DtMultiPayment Is Nothing, 0, DtMultiPayment.Rows.Count)
+            Btn_CardReader_Click(sender, e)
+            ' A refused amount has shown its message already.
+            If DtMultiPayment Is Nothing OrElse DtMultiPayment.Rows.Count = nRows Then Exit Sub
+        End If
+        DoneAndSave()
+    End Sub
+
+    Private Sub DoneAndSave()
+        If DtMultiPayment IsNot Nothing AndAlso Val(Txt_payment.Tag) = 0 Then
+            If Not ChargeCards() Then Exit Sub
+            ' The caller reads these after the dialog closes, with bIsDoneAndSave.
+            returnVlue = Val(Change.Text)
+            SelectedValueCustomerCombo = cmdCustomer.SelectedValue
+            CustomerPointPayed = Val(DtMultiPayment.Compute("Sum(PayValue)", "PaymentType='" & CInt(PaymentsTypes.PointsCard) & "'").ToString)
+            bIsTaxFree = CB_TaxFree.Checked
+            If dtpDriver.Visible Then
+                DriverDate = dtpDriver.Value
+                Drivertime = mtbDriver.Text
+            End If
+            bIsDoneAndSave = True
+            Me.Close()
+        Else
+            Console.Beep()
+            Dim Tmsg As New frm_Msg("Please Enter correct Paid Value", False, 0)
+            Tmsg.ShowDialog()
+            Tmsg.Dispose()
+            Txt_payment.Select()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' With a card gateway account set (FillCardSetting), each card payment not yet paid is charged
+    ''' with the customer's card. A declined charge is shown and leaves the invoice open.
+    ''' </summary>
+    Private Function ChargeCards() As Boolean
+        If String.IsNullOrEmpty(AccountId) Then Return True
+        For Each row As DataRow In DtMultiPayment.Rows
+            Dim nType As Integer = Val(row("PaymentType").ToString)
+            If row("IsPaid") OrElse Not IsCardType(nType) Then Continue For
+            Dim sExpiry As String = "", sCVV2 As String = ""
+            Dim dtCard As DataTable = Customer.SelectCustByCard(If(CustomerCardNo, ""))
+            If dtCard.Rows.Count > 0 Then
+                sExpiry = dtCard.Rows(0)("ExpirationCard").ToString
+                sCVV2 = dtCard.Rows(0)("CVV2").ToString
+            End If
+            Dim payment As New BPVB.BluePay
+            payment.setCCInformation(If(CustomerCardNo, ""), sExpiry, sCVV2)
+            payment.auth(row("PayValue").ToString)
+            payment.process()
+            If Not payment.isSuccessfulTransaction Then
+                Dim Tmsg As New frm_Msg("Transaction false", False, 0)
+                Tmsg.ShowDialog()
+                Tmsg.Dispose()
+                Return False
+            End If
+            row("IsPaid") = True
+        Next
+        Return True
+    End Function
+
+    Private Function IsCardType(ByVal nType As Integer) As Boolean
+        Return nType = PaymentsTypes.Visa Or nType = PaymentsTypes.Master Or nType = PaymentsTypes.AmericanExpress Or nType = PaymentsTypes.DiscoverdCard
+    End Function
+
+    ''' <summary>
+    ''' Pays the amount in the box in cash.
+    ''' </summary>
+    Private Sub BtnCash_Click(sender As Object, e As EventArgs) Handles BtnCash.Click
+        cmbcreditCardType.SelectedValue = CInt(PaymentsTypes.Change)
+        Btn_CardReader_Click(sender, e)
+    End Sub
+
+    Private Sub btn_PayBack_Click(sender As Object, e As EventArgs) Handles btn_PayBack.Click
+        bIsDoneAndSave = False
+        SelectedValueCustomerCombo = cmdCustomer.SelectedValue
+        Close()
+    End Sub
+
+    ''' <summary>
+    ''' The keypad types into ok, which gives the amount box its value; ok is emptied after each
+    ''' payment, so the next key starts a new amount.
+    ''' </summary>
+    Private Sub ok_TextChanged(sender As Object, e As EventArgs) Handles ok.TextChanged
+        If ok.Text <> "" Then Txt_payment.Text = ok.Text
+    End Sub
+
+    Private Sub button_Click(sender As Object, e As EventArgs) Handles button1.Click, button2.Click, button3.Click, button4.Click, button5.Click, button6.Click, button7.Click, button8.Click, button9.Click
+        If ok.Text.Length < oklength Then ok.Text += CType(sender, Button).Name.Substring(6)
+        Txt_payment.Focus()
+    End Sub
+
+    Private Sub button0_Click(sender As Object, e As EventArgs) Handles button0.Click
+        ' A leading zero is refused; "0." comes from the decimal button instead.
+        If ok.Text.Length < oklength AndAlso ok.Text.Length <> 0 Then ok.Text += "0"
+        Txt_payment.Focus()
+    End Sub
+
+    Private Sub Button10_Click(sender As Object, e As EventArgs) Handles Button10.Click
+        If ok.Text.Length < oklength Then
+            If ok.Text = "" Then ok.Text = "0"
+            If Not ok.Text.Contains(".") Then ok.Text += "."
+        End If
+        Txt_payment.Focus()
+    End Sub
+
+    Private Sub Backspace_Click(sender As Object, e As EventArgs) Handles buttonc.Click
+        If ok.Text.Length <> 0 Then ok.Text = ok.Text.Substring(0, ok.Text.Length - 1)
+        If ok.Text = "" Then Txt_payment.Text = Txt_payment.Tag
+        Txt_payment.Focus()
+    End Sub
+
+    Private Sub ShowDriver(ByVal bShow As Boolean)
+        cmbDriver.Visible = bShow
+        lbl_Driver.Visible = bShow
+        dtpDriver.Visible = bShow Or RB_Order.Checked
+        mtbDriver.Visible = bShow Or RB_Order.Checked
+    End Sub
+
+    Private Sub RB_Table_CheckedChanged(sender As Object, e As EventArgs) Handles RB_Table.CheckedChanged
+        If Not RB_Table.Checked Then Exit Sub
+        iOrder_Type_No = enmOrderType.ResturantTable
+        ParDeliveryValue = 0
+    End Sub
+
+    Private Sub RB_Takeaway_CheckedChanged(sender As Object, e As EventArgs) Handles RB_Takeaway.CheckedChanged
+        If Not RB_Takeaway.Checked Then Exit Sub
+        iOrder_Type_No = enmOrderType.Takeaway
+        ParDeliveryValue = 0
+    End Sub
+
+    ''' <summary>
+    ''' Delivery adds the taxed delivery charge to the amount to pay, and takes it off again when
+    ''' another order type is chosen. With DeliveryValue 2 and DeliveryTaxPer 16 it adds 2.32.
+    ''' </summary>
+    Private Sub RB_Delivery_CheckedChanged(sender As Object, e As EventArgs) Handles RB_Delivery.CheckedChanged
+        Dim nDelivery As Double = DeliveryValue * (1 + (DeliveryTaxPer / 100))
+        If RB_Delivery.Checked Then
+            iOrder_Type_No = enmOrderType.Delivery
+            ParDeliveryValue = nDelivery
+        Else
+            nDelivery = -nDelivery
+        End If
+        Total.Text = (Val(Total.Text) + nDelivery).ToString("0.00")
+        Txt_payment.Text = (Val(Txt_payment.Tag) + nDelivery).ToString("0.00")
+        Txt_payment.Tag = Txt_payment.Text
+    End Sub
+
+    Private Sub RB_Delivery2_CheckedChanged(sender As Object, e As EventArgs) Handles RB_Delivery2.CheckedChanged
+        If RB_Delivery2.Checked Then iOrder_Type_No = enmOrderType.Delivery
+        ShowDriver(RB_Delivery2.Checked Or RB_DeleviryPend.Checked)
+    End Sub
+
+    ''' <summary>
+    ''' A pending delivery is saved for its driver by the sales screen (IsSaveDeleviry).
+    ''' </summary>
+    Private Sub RB_DeleviryPend_CheckedChanged(sender As Object, e As EventArgs) Handles RB_DeleviryPend.CheckedChanged
+        IsSaveDeleviry = RB_DeleviryPend.Checked
+        If RB_DeleviryPend.Checked Then iOrder_Type_No = enmOrderType.Delivery
+        ShowDriver(RB_Delivery2.Checked Or RB_DeleviryPend.Checked)
+    End Sub
+
+    Private Sub RB_DeleviryPend_Click(sender As Object, e As EventArgs) Handles RB_DeleviryPend.Click
+        cmbDriver.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' An order for later takes the date and time in the driver boxes.
+    ''' </summary>
+    Private Sub RB_Order_CheckedChanged(sender As Object, e As EventArgs) Handles RB_Order.CheckedChanged
+        If RB_Order.Checked Then iOrder_Type_No = enmOrderType.Takeaway
+        ShowDriver(RB_Delivery2.Checked Or RB_DeleviryPend.Checked)
+    End Sub
+
+    ''' <summary>
+    ''' EBT pays the EBT share with food stamps.
+    ''' </summary>
+    Private Sub RB_EBT_CheckedChanged(sender As Object, e As EventArgs) Handles RB_EBT.CheckedChanged
+        If Not RB_EBT.Checked Then Exit Sub
+        cmbcreditCardType.SelectedValue = CInt(PaymentsTypes.FoodStamp)
+        Txt_payment.Text = lbl_TotalEBT.Text
+    End Sub
+
+    Private Sub CB_PrintA4_CheckedChanged(sender As Object, e As EventArgs) Handles CB_PrintA4.CheckedChanged
+        PrintToA4 = CB_PrintA4.Checked
+    End Sub
+
+    ''' <summary>
+    ''' The sales screen opens the premiums after the sale when FlagPremuims and FlagCust are 1, and
+    ''' the receipt voucher (CheckBox1) when FlagCust alone is 1.
+    ''' </summary>
+    Private Sub CB_Premuims_CheckedChanged(sender As Object, e As EventArgs) Handles CB_Premuims.CheckedChanged
+        FlagPremuims = If(CB_Premuims.Checked, 1, 0)
+        FlagCust = If(CB_Premuims.Checked Or CheckBox1.Checked, 1, 0)
+    End Sub
+
+    Private Sub CheckBox1_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox1.CheckedChanged
+        FlagCust = If(CB_Premuims.Checked Or CheckBox1.Checked, 1, 0)
+    End Sub
+
+    Private Sub cb_creditCardP_CheckedChanged(sender As Object, e As EventArgs) Handles cb_creditCardP.CheckedChanged
+        isDebit = Not cb_creditCardP.Checked
+    End Sub
+
+    Private Sub cb_multi_CheckedChanged(sender As Object, e As EventArgs) Handles cb_multi.CheckedChanged
+        IsMulti = cb_multi.Checked
+    End Sub
+
+    ''' <summary>
+    ''' Points pay at most the amount left.
+    ''' </summary>
+    Private Sub CB_PayPoint_CheckedChanged(sender As Object, e As EventArgs) Handles CB_PayPoint.CheckedChanged
+        If CB_PayPoint.Checked Then
+            cmbcreditCardType.SelectedValue = CInt(PaymentsTypes.PointsCard)
+            Txt_payment.Text = Math.Min(TxtPoints, CDec(Val(Txt_payment.Tag))).ToString("0.00")
+        Else
+            cmbcreditCardType.SelectedIndex = 0
+            Txt_payment.Text = Txt_payment.Tag
+        End If
+    End Sub
+
+    Private Sub cmbDriver_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbDriver.SelectedIndexChanged
+        If cmbDriver.SelectedValue IsNot Nothing Then DriverName = cmbDriver.SelectedValue.ToString
+    End Sub
+
+    ''' <summary>
+    ''' A card way asks for the card to be swiped.
+    ''' </summary>
+    Private Sub cmbcreditCardType_SelectedValueChanged(sender As Object, e As EventArgs) Handles cmbcreditCardType.SelectedValueChanged
+        If cmbcreditCardType.SelectedValue Is Nothing OrElse TypeOf cmbcreditCardType.SelectedValue Is DataRowView Then Exit Sub
+        CardType = cmbcreditCardType.SelectedValue.ToString
+        lbl_Swipe.Visible = IsCardType(cmbcreditCardType.SelectedValue)
+        Txt_payment.Focus()
+    End Sub
+
+    Private Sub txtCustomerCard_TextChanged(sender As Object, e As EventArgs) Handles txtCustomerCard.TextChanged
+        CustomerCardNo = txtCustomerCard.Text.Trim
+    End Sub
+
+    ''' <summary>
+    ''' Enter finds the card's customer and points.
+    ''' </summary>
+    Private Sub txtCustomerCard_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtCustomerCard.KeyPress
+        If e.KeyChar <> ChrW(Keys.Enter) Then
+            numeric_(txtCustomerCard, e, ValidType.Number)
+            Exit Sub
+        End If
+        Dim dtCard As DataTable = Customer.SelectCustByCard(CustomerCardNo)
+        If dtCard.Rows.Count = 0 Then
+            Dim Tmsg As New frm_Msg("Your Payment Method is not valid", False, 0)
+            Tmsg.ShowDialog()
+            Tmsg.Dispose()
+            Exit Sub
+        End If
+        cmdCustomer.SelectedValue = dtCard.Rows(0)("Cust_ID")
+        lbl_CustomerName.Text = dtCard.Rows(0)("Cust_Name").ToString
+        TxtPoints = Customer.GetTotalPoints(CustomerCardNo)
+        lblPointValue.Text = TxtPoints.ToString
+        RefreshValues()
+    End Sub
+
+    Private Sub btn_DelaySplash_Click(sender As Object, e As EventArgs) Handles btn_DelaySplash.Click
+        DateEnter = Date.Now
+        TimerDelay.Start()
+    End Sub
+
+    ''' <summary>
+    ''' Each option box shows its number box while checked.
+    ''' </summary>
+    Private Sub ShowOptionBoxes(sender As Object, e As EventArgs) Handles CB_TaxFree.CheckedChanged, CB_Cheque.CheckedChanged, CB_GiftVoucher.CheckedChanged
+        tbTaxFree.Visible = CB_TaxFree.Checked
+        lblTaxFree.Visible = CB_TaxFree.Checked
+        btnTaxFreeImage.Visible = CB_TaxFree.Checked
+        tbChequeNo.Visible = CB_Cheque.Checked
+        lblCheque.Visible = CB_Cheque.Checked
+        tbGiftNumber.Visible = CB_GiftVoucher.Checked
+        lblGiftCard.Visible = CB_GiftVoucher.Checked
+        gvGift.Visible = CB_GiftVoucher.Checked
+    End Sub
+
+    Private Sub tbTaxFree_TextChanged(sender As Object, e As EventArgs) Handles tbTaxFree.TextChanged
+        sTaxFreeN = tbTaxFree.Text.Trim
+    End Sub
+
+    Private Sub tbChequeNo_TextChanged(sender As Object, e As EventArgs) Handles tbChequeNo.TextChanged
+        sChequeN = tbChequeNo.Text.Trim
+    End Sub
+
+    Private Sub tbGiftNumber_TextChanged(sender As Object, e As EventArgs) Handles tbGiftNumber.TextChanged
+        sGiftBarcode = tbGiftNumber.Text.Trim
+    End Sub
 End Class
