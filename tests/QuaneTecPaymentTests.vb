@@ -1,0 +1,110 @@
+Imports System.IO
+Imports QuaneTec
+
+' The payment screen, built as the sales screen builds it for an invoice of 25.00 and shown as its
+' dialog; each test pays on it as a cashier would and reads what the sales screen reads back.
+<Collection("WizardDatabase")>
+Public Class QuaneTecPaymentTests
+    Private ReadOnly db As WizardDatabase
+
+    Public Sub New(db As WizardDatabase)
+        Me.db = db
+        Directory.SetCurrentDirectory(db.Folder)
+        POSBuissnes.PrintCrystalReport.r_CompID = 1
+        POSBuissnes.PrintCrystalReport.r_BranchID = 1
+    End Sub
+
+    ' frmFrontOffice's call: held, F5, salesman, tax, customer, EBT count, before tax, total, EBT
+    ' customer, EBT total, call centre, extension, salesman, pharmacy, discount.
+    Private Function Pay(ByVal act As Action(Of frmPayment2)) As frmPayment2
+        Dim frm As frmPayment2 = Nothing
+        OnSta(Sub()
+                  frm = New frmPayment2(False, False, 0, 0D, "Cash customer", "0.00", 25.0, 25.0, False, 0, "", "", "0", "0", 0D)
+                  frm.nPaymentsType = 1
+                  frm.SelectedValueCustomerCombo = 1
+                  frm.CashierID = 1
+                  WhenOpen(Of frmPayment2)(act)
+                  frm.ShowDialog()
+              End Sub)
+        Return frm
+    End Function
+
+    ' Runs act and returns the text of the message that it shows.
+    Private Function Message(ByVal act As Action) As String
+        Dim text As String = Nothing
+        WhenOpen(Of frm_Msg)(Sub(m)
+                                 text = Find(Of Label)(m, "lbl_Msg").Text
+                                 m.Close()
+                             End Sub)
+        act()
+        Return text
+    End Function
+
+    <Fact>
+    Public Sub CashOverTheTotalGivesChange()
+        Dim frm = Pay(Sub(f) Press(f, "button3", "button0", "btnDone"))
+        Assert.True(frm.bIsDoneAndSave)
+        Assert.Equal(5.0, frm.returnVlue)
+        Assert.Equal(1, frm.DtMultiPayment.Rows.Count)
+        Assert.Equal(25.0, CDbl(frm.DtMultiPayment.Rows(0)("PayValue")))
+        Assert.Equal(CInt(frmPayment2.PaymentsTypes.Change), frm.nPaymentsType)
+    End Sub
+
+    ' Part in cash, the rest by card (no card gateway set): two ways.
+    <Fact>
+    Public Sub PartThenRestIsMoreThanOneWay()
+        Dim left As String = Nothing
+        Dim frm = Pay(Sub(f)
+                          Press(f, "button1", "button0", "BtnCash")
+                          left = Find(Of TextBox)(f, "Txt_payment").Text
+                          Find(Of ComboBox)(f, "cmbcreditCardType").SelectedValue = CInt(frmPayment2.PaymentsTypes.Visa)
+                          Press(f, "btnDone")
+                      End Sub)
+        Assert.Equal("15.00", left)
+        Assert.True(frm.bIsDoneAndSave)
+        Assert.Equal(2, frm.DtMultiPayment.Rows.Count)
+        Assert.Equal(CInt(frmPayment2.PaymentsTypes.MoreThanOneWay), frm.nPaymentsType)
+    End Sub
+
+    ' With a card gateway account the card is charged; the gateway declines, so the invoice stays
+    ' open and unpaid.
+    <Fact>
+    Public Sub DeclinedCardLeavesTheInvoiceUnpaid()
+        db.Scalar("INSERT INTO CardsSettings (AccountID, Comp_ID, BranchID) VALUES ('100200300', 1, 1)")
+        Dim shown As String = Nothing
+        Try
+            Dim frm = Pay(Sub(f)
+                              Find(Of ComboBox)(f, "cmbcreditCardType").SelectedValue = CInt(frmPayment2.PaymentsTypes.Visa)
+                              shown = Message(Sub() Press(f, "btnDone"))
+                              f.Close()
+                          End Sub)
+            Assert.Equal("Transaction false", shown)
+            Assert.False(frm.bIsDoneAndSave)
+            Assert.False(CBool(frm.DtMultiPayment.Rows(0)("IsPaid")))
+        Finally
+            db.Scalar("DELETE FROM CardsSettings")
+        End Try
+    End Sub
+
+    ' While setting 262 is empty a card may not pay more than is owed: the amount is refused and
+    ' nothing is recorded.
+    <Fact>
+    Public Sub CardOverPaymentIsRefused()
+        db.Scalar("UPDATE SettingsProgram SET Status = '' WHERE ID = 263")
+        Dim offered As String = Nothing
+        Try
+            Dim frm = Pay(Sub(f)
+                              Find(Of ComboBox)(f, "cmbcreditCardType").SelectedValue = CInt(frmPayment2.PaymentsTypes.Visa)
+                              Press(f, "button3", "button0")
+                              Message(Sub() Press(f, "btnDone"))
+                              offered = Find(Of TextBox)(f, "Txt_payment").Text
+                              f.Close()
+                          End Sub)
+            Assert.Equal("25.00", offered)
+            Assert.False(frm.bIsDoneAndSave)
+            Assert.Null(frm.DtMultiPayment)
+        Finally
+            db.Scalar("UPDATE SettingsProgram SET Status = '0' WHERE ID = 263")
+        End Try
+    End Sub
+End Class
