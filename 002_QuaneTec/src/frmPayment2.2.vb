@@ -654,4 +654,77 @@ Partial Public Class frmPayment2
     Private Sub tbGiftNumber_TextChanged(sender As Object, e As EventArgs) Handles tbGiftNumber.TextChanged
         sGiftBarcode = tbGiftNumber.Text.Trim
     End Sub
+    ''' <summary>
+    ''' A keypad result of 0 counts as no entry and returns False without a message. Any other
+    ''' result is compared as text with the trimmed password.
+    ''' </summary>
+    Private Function CheckIfPasswordIsCorrect(ByVal Password As String) As Boolean
+        Dim retVlue As Boolean = False
+        Using WithKeypad = New frm_Password(False)
+            WithKeypad.ShowDialog()
+            Dim kyValue As String = WithKeypad.returnVlue.ToString  'Return Entered Value
+            If kyValue <> 0 Then
+                If kyValue = If(Password, "").Trim Then
+                    retVlue = True
+                Else
+                    Console.Beep()
+                    PlayAudioMethod("IncorrectPassword.wav")
+                    Dim WithErrors = New frm_Msg(If(InterfaceLanguage = InterfaceArabic, "رقم الباسورد الذي قمت بإدخاله غير صحيح", "Incorrect Password"), False, 0)
+                    WithErrors.ShowDialog()
+                End If
+            End If
+        End Using
+        Txt_payment.Focus()
+        Return retVlue
+    End Function
+
+    ''' <summary>
+    ''' Plays only when DisplayMessagesMethod is 1 or 2. A missing or unplayable file is ignored.
+    ''' </summary>
+    Private Sub PlayAudioMethod(ByVal fileName As String)
+        If DisplayMessagesMethod = 1 Or DisplayMessagesMethod = 2 Then
+            Try
+                My.Computer.Audio.Play(mypath.FullName & "\Sound\" & fileName)
+            Catch ex As Exception
+            End Try
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' These buttons close without setting bIsDoneAndSave. The caller tells them apart by
+    ''' bIsWastedAndSample, bTypeIsWasted, bStaffMeals and isReturnPruduct.
+    ''' </summary>
+    Private Sub btn_Wasted_Click(sender As Object, e As EventArgs) Handles btn_Wasted.Click
+        If CheckIfPasswordIsCorrect(Wasted_Password) Then
+            bIsWastedAndSample = True
+            bTypeIsWasted = True
+            Close()
+        End If
+    End Sub
+
+    Private Sub btn_Sample_Click(sender As Object, e As EventArgs) Handles btn_Sample.Click
+        If CheckIfPasswordIsCorrect(Sample_Password) Then
+            bIsWastedAndSample = True
+            bTypeIsWasted = False
+            Close()
+        End If
+    End Sub
+
+    Private Sub btn_StaffMeals_Click(sender As Object, e As EventArgs) Handles btn_StaffMeals.Click
+        If CheckIfPasswordIsCorrect(StaffMeals_Password) Then
+            bStaffMeals = True
+            Using WithUser = New frm_SelectUser()
+                WithUser.ShowDialog()
+                nUserID = WithUser.nReturnUserID
+            End Using
+            Close()
+        End If
+    End Sub
+
+    Private Sub btn_ReturnsProduct_Click(sender As Object, e As EventArgs) Handles btn_ReturnsProduct.Click
+        If CheckIfPasswordIsCorrect(ReturnProduct_Password) Then
+            isReturnPruduct = True
+            Close()
+        End If
+    End Sub
 End Class
