@@ -29,13 +29,10 @@ Public Class QuaneTecPaymentTests
         Return frm
     End Function
 
-    ' Runs act and returns the text of the message that it shows.
+    ' Runs act and returns the text of the message that it shows; the message closes by itself.
     Private Function Message(ByVal act As Action) As String
         Dim text As String = Nothing
-        WhenOpen(Of frm_Msg)(Sub(m)
-                                 text = Find(Of Label)(m, "lbl_Msg").Text
-                                 m.Close()
-                             End Sub)
+        WhenOpen(Of frm_Msg)(Sub(m) text = Find(Of Label)(m, "lbl_Msg").Text)
         act()
         Return text
     End Function

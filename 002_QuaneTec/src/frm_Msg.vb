@@ -3,8 +3,8 @@ Public Class frm_Msg
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
         ' Without a cancel button, the popup closes on the first 2000 ms tick.
         If Btn_Exit1.Visible = False Then
-            Me.Dispose()
             Me.Close()
+            Me.Dispose()
         End If
     End Sub
 
@@ -32,8 +32,8 @@ Public Class frm_Msg
     Private Sub btnExit_Click(sender As Object, e As EventArgs) Handles Btn_Exit1.Click
         ' Lets the caller tell a user cancel from an automatic close.
         IsExit = True
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
     Private Sub Timer2_Tick(sender As Object, e As EventArgs) Handles Timer2.Tick
         ' Every 500 ms tick takes one off the shown number, so a start of 10 reaches 1 after 9
@@ -45,8 +45,8 @@ Public Class frm_Msg
             ' test fails.
             Timer2.Enabled = False
             If POSBuissnes.TestConniction.TestSqlConn() = True Then
-                Me.Dispose()
                 Me.Close()
+                Me.Dispose()
             Else
                 lbl_TimeShow.Text = 5
                 Timer2.Enabled = True
