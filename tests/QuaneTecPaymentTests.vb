@@ -16,12 +16,12 @@ Public Class QuaneTecPaymentTests
 
     ' frmFrontOffice's call: held, F5, salesman, tax, customer, EBT count, before tax, total, EBT
     ' customer, EBT total, call centre, extension, salesman, pharmacy, discount.
-    Private Function Pay(ByVal act As Action(Of frmPayment2)) As frmPayment2
+    Private Function Pay(ByVal act As Action(Of frmPayment2), Optional ByVal customer As Integer = 1) As frmPayment2
         Dim frm As frmPayment2 = Nothing
         OnSta(Sub()
                   frm = New frmPayment2(False, False, 0, 0D, "Cash customer", "0.00", 25.0, 25.0, False, 0, "", "", "0", "0", 0D)
                   frm.nPaymentsType = 1
-                  frm.SelectedValueCustomerCombo = 1
+                  frm.SelectedValueCustomerCombo = customer
                   frm.CashierID = 1
                   WhenOpen(Of frmPayment2)(act)
                   frm.ShowDialog()
@@ -103,5 +103,26 @@ Public Class QuaneTecPaymentTests
         Finally
             db.Scalar("UPDATE SettingsProgram SET Status = '0' WHERE ID = 263")
         End Try
+    End Sub
+
+    ' On credit what is left is owed by the customer; the cash customer (1) gets no credit.
+    <Fact>
+    Public Sub CreditLeavesTheRestOwedByACustomerOnRecord()
+        db.Scalar("INSERT INTO Customers (Cust_ID, Cust_Name, CompID, BranchID) VALUES (78, 'Credit customer', 1, 1)")
+        Dim cashCredit As Boolean = True
+        Pay(Sub(f)
+                Dim credit = Find(Of CheckBox)(f, "CB_Credit")
+                credit.Checked = True
+                cashCredit = credit.Checked
+                f.Close()
+            End Sub)
+        Dim frm = Pay(Sub(f)
+                          Find(Of CheckBox)(f, "CB_Credit").Checked = True
+                          Press(f, "btnDone")
+                      End Sub, 78)
+        Assert.False(cashCredit)
+        Assert.True(frm.bIsDoneAndSave)
+        Assert.Equal(25.0, CDbl(frm.DtMultiPayment.Rows(0)("PayValue")))
+        Assert.Equal(CInt(frmPayment2.PaymentsTypes.Credit), frm.nPaymentsType)
     End Sub
 End Class

@@ -362,6 +362,14 @@ Partial Public Class frmPayment2
     ''' nothing is left to pay.
     ''' </summary>
     Private Sub btnDone_Click(sender As Object, e As EventArgs) Handles btnDone.Click
+        ' On credit the customer owes what is left.
+        If CB_Credit.Checked AndAlso Val(Txt_payment.Tag) > 0 Then
+            CreateDT()
+            DtMultiPayment.Rows.Add(DtMultiPayment.Rows.Count + 1, CInt(PaymentsTypes.Credit), Val(Txt_payment.Tag), CB_Credit.Text, isDebit, False)
+            nPaymentsType = If(DtMultiPayment.Rows.Count > 1, PaymentsTypes.MoreThanOneWay, PaymentsTypes.Credit)
+            Txt_payment.Text = "0"
+            Txt_payment.Tag = 0
+        End If
         If Val(Txt_payment.Tag) > 0 Then
             Dim nRows As Integer = If(DtMultiPayment Is Nothing, 0, DtMultiPayment.Rows.Count)
             Btn_CardReader_Click(sender, e)
@@ -726,5 +734,33 @@ Partial Public Class frmPayment2
             isReturnPruduct = True
             Close()
         End If
+    End Sub
+    ''' <summary>
+    ''' Credit is for a customer on record; customer 1 is the cash customer. The sales screen checks
+    ''' the credit limit.
+    ''' </summary>
+    Private Sub CB_Credit_CheckedChanged(sender As Object, e As EventArgs) Handles CB_Credit.CheckedChanged
+        If CB_Credit.Checked AndAlso (cmdCustomer.SelectedValue Is Nothing OrElse cmdCustomer.SelectedValue = 1) Then
+            CB_Credit.Checked = False
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' An empty barcode does nothing. Only the first row returned is used.
+    ''' </summary>
+    Private Sub FillGiftVoucher()
+        If sGiftBarcode = "" Then Exit Sub
+        Dim dtGift As DataTable = POSBuissnes.GiftVoucher.GetGiftVoucherByBarcode(sGiftBarcode, ValidDate)
+        gvGift.DataSource = dtGift
+        ExpDate = If(dtGift.Rows.Count > 0, dtGift.Rows(0)("ExpDate").ToString, "")
+        GiftValue = If(dtGift.Rows.Count > 0, dtGift.Rows(0)("CurrentValue").ToString, "")
+    End Sub
+
+    Private Sub tbGiftNumber_KeyDown(sender As Object, e As KeyEventArgs) Handles tbGiftNumber.KeyDown
+        If e.KeyCode = Keys.Enter Then FillGiftVoucher()
+    End Sub
+
+    Private Sub tbGiftNumber_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles tbGiftNumber.Validating
+        FillGiftVoucher()
     End Sub
 End Class
