@@ -3,7 +3,7 @@ Imports POSBuissnes
 Partial Public Class frmPurchase
     Inherits System.Windows.Forms.Form
 
-    Private Sub groupItemPNL_Paint(sender As Object, e As PaintEventArgs) Handles groupItemPNL.Paint
+    Private Sub groupItemPNL_Paint(sender As Object, e As PaintEventArgs) Handles groupItemPNL.Paint, itemOfGroupPNL.Paint, LogoPanel.Paint
 
     End Sub
 
@@ -46,7 +46,7 @@ Partial Public Class frmPurchase
 
     End Sub
 
-    Private Sub lblChange_Click(sender As Object, e As EventArgs) Handles lblChange.Click
+    Private Sub lblChange_Click(sender As Object, e As EventArgs) Handles lblChange.Click, lblSubTotal.Click, lblTAXTOTAL.Click
 
     End Sub
 End Class

@@ -32,7 +32,7 @@ Partial Public Class frmPurchase
     End Sub
 
     ''' <summary>The invoice tax choice changes the totals, so they are worked out again.</summary>
-    Private Sub cmbInvoiceTax_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles cmbInvoiceTax.SelectionChangeCommitted
+    Private Sub cmbInvoiceTax_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles cmbInvoiceTax.SelectionChangeCommitted, cmbInvoiceTax.SelectedIndexChanged
         MoneyRequired()
         tbBarCode.Focus()
     End Sub

@@ -1,0 +1,45 @@
+Imports System.IO
+Imports POSBuissnes
+Imports QuaneTec
+
+' The purchase invoice screen and the sales report screen, opened as the main window opens them, on
+' the wizard's database.
+<Collection("WizardDatabase")>
+Public Class QuaneTecPurchaseReportTests
+    Private ReadOnly db As WizardDatabase
+
+    Public Sub New(db As WizardDatabase)
+        Me.db = db
+        Directory.SetCurrentDirectory(db.Folder)
+        PrintCrystalReport.r_CompID = 1
+        PrintCrystalReport.r_BranchID = 1
+    End Sub
+
+    ' A quantity typed on the keypad from the purchase grid gives the line and the invoice their
+    ' totals again: the store's item query costs the item 2 with its tax of 0.5, so 3; three of
+    ' them are 9, and 4.5 of tax.
+    <Fact>
+    Public Sub QuantityTypedInThePurchaseGridRecalculatesTheTotal()
+        db.Scalar("INSERT INTO Tax (Tax_ID, TaxARDesc, TAXEnDesc, Tax_Value, NORSANIAActive) VALUES (84, N'50', N'50', 50, 1)")
+        db.Scalar("INSERT INTO MainCategories (Cat_ID, Cat_ADesc, Cat_EDesc, CompID, BranchID) VALUES (84, N'Bakery', N'Bakery', 1, 1)")
+        db.Scalar("INSERT INTO SubCategories (Sub_Cat_ID, Sub_Cat_ADesc, Sub_Cat_EDesc, Cat_No, CompID, BranchID) VALUES (84, N'Flour', N'Flour', 84, 1, 1)")
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_SubCat_No, P_Cat_No, P_Unit_No, P_Tax, P_Price1, P_Cost, P_Current_Qnty, P_IsActive, CompID, BranchID) VALUES (N'8401', N'8401', N'Flour', N'Flour', 84, 84, 1, 84, 5, 2, 10, 1, 1, 1)")
+        ' The user card saves this password; the wizard's first user has none, and the screen reads it.
+        db.Scalar("UPDATE UserPremissions SET DeleteItemOfGrid_Password = N'' WHERE User_ID = 1")
+        Screens.OnSta(Sub()
+                          Using frm As New frmPurchase
+                              frm.dtCashier = User.GetUserInformations_ByIDAndPassword(1, "1", 1, 1).Tables(0)
+                              frm.Show()
+                              frm.tbBarCode.Text = "8401"
+                              frm.AddProductToGVByBarcode(False)
+                              Screens.WhenOpen(Of frm_Keypad)(Sub(k) Screens.Press(k, "button3", "done"))
+                              Dim click As New DataGridViewCellMouseEventArgs(frm.Qty.Index, 0, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+                              Screens.CallPrivate(frm, "nformationOFOrdersGV_CellMouseClick", frm.nformationOFOrdersGV, click)
+                              Dim line = frm.dtsAllTable.Tables(0).Rows(0)
+                              Assert.Equal(9.0, CDbl(line("TotalPrice")))
+                              Assert.Equal(4.5, CDbl(line("TaxV")))
+                              Assert.Contains("13.50", frm.btnTotal.Text)
+                          End Using
+                      End Sub)
+    End Sub
+End Class
