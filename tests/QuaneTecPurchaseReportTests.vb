@@ -42,4 +42,29 @@ Public Class QuaneTecPurchaseReportTests
                           End Using
                       End Sub)
     End Sub
+
+    ' The report screen's Load fills the lists that its reports filter by, and Refresh lists a
+    ' saved invoice of the day.
+    <Fact>
+    Public Sub SalesReportLoadFillsItsListsAndRefreshShowsTheInvoice()
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_SubCat_No, P_Cat_No, P_Unit_No, P_Tax, P_Price1, P_Cost, P_Current_Qnty, CompID, BranchID) VALUES (N'8402', N'8402', N'Rice', N'Rice', 1, 1, 1, 1, 5, 2, 10, 1, 1)")
+        Dim lines As New DataTable
+        For Each c In {"IndexRow", "IsReplP1P2", "SalePrice", "P2", "Tax", "Barcode", "ItemName", "G_ID", "Unit_No", "Quantity", "Services", "P_Cost", "Discount", "OfferQty", "OfferPrice", "P_ID"}
+            lines.Columns.Add(c)
+        Next
+        lines.Rows.Add(1, False, 5, 5, 0, "8402", "Rice", 1, 1, 2, 0, 2, 0, 0, 0, "8402")
+        Assert.Equal(1, New POSDataAccess.InvoiceDataAcces().AddNew_MasterInvoice(8402, Date.Today, Date.Now, 1, 1, 1, 1, 1, 1, 1, Date.Today.Year, 10, 1, 1, 1, -1, "-1", "-1", "-1", -1, -1, 10, "-1",
+                                                                    lines, "", "", "", "", "", "", "0", 1, 0, "", 0, 1, 1, -1, False, "0", False))
+        Screens.OnSta(Sub()
+                          Using frm As New frm_salesreportmaker
+                              frm.Show()
+                              Assert.Equal(-1, CInt(frm.cmdCashier.SelectedValue))
+                              Assert.True(frm.cmdCashier.Items.Count > 1)
+                              Assert.True(frm.cmdPoints.Items.Count > 1)
+                              frm.btn_Refresh.PerformClick()
+                              Dim invoices = CType(frm.gvAllMasterInvoice.DataSource, DataTable)
+                              Assert.Single(invoices.Select("Invoice_No = 8402"))
+                          End Using
+                      End Sub)
+    End Sub
 End Class

@@ -197,9 +197,6 @@ Partial Class frm_salesreportmaker
         TabP_RptEtlafAndParts.Controls.Add(lbl_EtlafToDate)
         TabP_RptEtlafAndParts.Controls.Add(lbl_EtlafFromDate)
         TabP_RptEtlafAndParts.Controls.Add(tbInvoiceIDWS)
-        Me.ErrorProviderTime.SetError(TabP_RptEtlafAndParts, resources.GetString("TabP_RptEtlafAndParts.Error"))
-        Me.ErrorProviderTime.SetIconAlignment(TabP_RptEtlafAndParts, CType(resources.GetObject("TabP_RptEtlafAndParts.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        Me.ErrorProviderTime.SetIconPadding(TabP_RptEtlafAndParts, CType(resources.GetObject("TabP_RptEtlafAndParts.IconPadding"), Integer))
         TabP_RptEtlafAndParts.Name = "TabP_RptEtlafAndParts"
         resources.ApplyResources(gvAllMasterInvoiceWS, "gvAllMasterInvoiceWS")
         gvAllMasterInvoiceWS.AllowUserToAddRows = False

@@ -68,9 +68,6 @@ Partial Class frm_salesreportmaker
         Me.TabP_SalesRep.Controls.Add(Me.TextBox4)
         Me.TabP_SalesRep.Controls.Add(Me.TextBox6)
         Me.TabP_SalesRep.Controls.Add(Me.btn_UpdateMasterIvoice)
-        Me.ErrorProviderTime.SetError(Me.TabP_SalesRep, resources.GetString("TabP_SalesRep.Error"))
-        Me.ErrorProviderTime.SetIconAlignment(Me.TabP_SalesRep, CType(resources.GetObject("TabP_SalesRep.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        Me.ErrorProviderTime.SetIconPadding(Me.TabP_SalesRep, CType(resources.GetObject("TabP_SalesRep.IconPadding"), Integer))
         Me.TabP_SalesRep.Name = "TabP_SalesRep"
         '
         'CB_InvPrintCustomizedA4

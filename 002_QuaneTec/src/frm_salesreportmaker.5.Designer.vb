@@ -411,9 +411,6 @@ Partial Class frm_salesreportmaker
         Me.TabP_ReturnItems.Controls.Add(Me.GroupBox7)
         Me.TabP_ReturnItems.Controls.Add(Me.GroupBox5)
         Me.TabP_ReturnItems.Controls.Add(Me.GroupBox6)
-        Me.ErrorProviderTime.SetError(Me.TabP_ReturnItems, resources.GetString("TabP_ReturnItems.Error"))
-        Me.ErrorProviderTime.SetIconAlignment(Me.TabP_ReturnItems, CType(resources.GetObject("TabP_ReturnItems.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        Me.ErrorProviderTime.SetIconPadding(Me.TabP_ReturnItems, CType(resources.GetObject("TabP_ReturnItems.IconPadding"), Integer))
         Me.TabP_ReturnItems.Name = "TabP_ReturnItems"
         resources.ApplyResources(Me.GroupBox9, "GroupBox9")
         Me.GroupBox9.Controls.Add(Me.lblRetTotal)

@@ -161,9 +161,6 @@ Partial Class frm_salesreportmaker
         TabP_OldItems.Controls.Add(Me.DateStart2)
         TabP_OldItems.Controls.Add(Me.lbl_OldFromDate)
         TabP_OldItems.Controls.Add(Me.lbl_OldToDate)
-        ErrorProviderTime.SetError(TabP_OldItems, resources.GetString("TabP_OldItems.Error"))
-        ErrorProviderTime.SetIconAlignment(TabP_OldItems, CType(resources.GetObject("TabP_OldItems.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        ErrorProviderTime.SetIconPadding(TabP_OldItems, CType(resources.GetObject("TabP_OldItems.IconPadding"), Integer))
         TabP_OldItems.Name = "TabP_OldItems"
         'cmbSupplier2
         resources.ApplyResources(cmbSupplier2, "cmbSupplier2")
@@ -293,9 +290,6 @@ Partial Class frm_salesreportmaker
         TabP_RptSalesForSuppliers.Controls.Add(Me.lbl_RepToHour)
         TabP_RptSalesForSuppliers.Controls.Add(Me.lbl_RepFromHour)
         TabP_RptSalesForSuppliers.Controls.Add(Me.lbl_RepToDate)
-        ErrorProviderTime.SetError(TabP_RptSalesForSuppliers, resources.GetString("TabP_RptSalesForSuppliers.Error"))
-        ErrorProviderTime.SetIconAlignment(TabP_RptSalesForSuppliers, CType(resources.GetObject("TabP_RptSalesForSuppliers.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        ErrorProviderTime.SetIconPadding(TabP_RptSalesForSuppliers, CType(resources.GetObject("TabP_RptSalesForSuppliers.IconPadding"), Integer))
         TabP_RptSalesForSuppliers.Name = "TabP_RptSalesForSuppliers"
         'ddl_SuplierSubCat
         resources.ApplyResources(ddl_SuplierSubCat, "ddl_SuplierSubCat")

@@ -175,9 +175,6 @@ Partial Class frm_salesreportmaker
         Me.TabP_DeleteItems.Controls.Add(Me.Dd1)
         Me.TabP_DeleteItems.Controls.Add(Me.Dd2)
         Me.TabP_DeleteItems.Controls.Add(Me.gvDelete)
-        Me.ErrorProviderTime.SetError(Me.TabP_DeleteItems, resources.GetString("TabP_DeleteItems.Error"))
-        Me.ErrorProviderTime.SetIconAlignment(Me.TabP_DeleteItems, CType(resources.GetObject("TabP_DeleteItems.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        Me.ErrorProviderTime.SetIconPadding(Me.TabP_DeleteItems, CType(resources.GetObject("TabP_DeleteItems.IconPadding"), Integer))
         Me.TabP_DeleteItems.Name = "TabP_DeleteItems"
         resources.ApplyResources(Me.lbl_DelCasher, "lbl_DelCasher")
         Me.ErrorProviderTime.SetError(Me.lbl_DelCasher, resources.GetString("lbl_DelCasher.Error"))
@@ -253,9 +250,6 @@ Partial Class frm_salesreportmaker
         Me.TabP_SerialsNo.Controls.Add(Me.GroupBox4)
         Me.TabP_SerialsNo.Controls.Add(Me.GB_TransNoSerial)
         Me.TabP_SerialsNo.Controls.Add(Me.gvSerial)
-        Me.ErrorProviderTime.SetError(Me.TabP_SerialsNo, resources.GetString("TabP_SerialsNo.Error"))
-        Me.ErrorProviderTime.SetIconAlignment(Me.TabP_SerialsNo, CType(resources.GetObject("TabP_SerialsNo.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        Me.ErrorProviderTime.SetIconPadding(Me.TabP_SerialsNo, CType(resources.GetObject("TabP_SerialsNo.IconPadding"), Integer))
         Me.TabP_SerialsNo.Name = "TabP_SerialsNo"
         resources.ApplyResources(Me.Label89, "Label89")
         Me.ErrorProviderTime.SetError(Me.Label89, resources.GetString("Label89.Error"))
@@ -377,9 +371,6 @@ Partial Class frm_salesreportmaker
         Me.TabP_Jard.Controls.Add(Me.GB_JardJardBranch)
         Me.TabP_Jard.Controls.Add(Me.GB_JardStoreBetweenDate)
         Me.TabP_Jard.Controls.Add(Me.GB_JardAllStore)
-        Me.ErrorProviderTime.SetError(Me.TabP_Jard, resources.GetString("TabP_Jard.Error"))
-        Me.ErrorProviderTime.SetIconAlignment(Me.TabP_Jard, CType(resources.GetObject("TabP_Jard.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        Me.ErrorProviderTime.SetIconPadding(Me.TabP_Jard, CType(resources.GetObject("TabP_Jard.IconPadding"), Integer))
         Me.TabP_Jard.Name = "TabP_Jard"
         resources.ApplyResources(Me.GB_JardJardBranch, "GB_JardJardBranch")
         Me.GB_JardJardBranch.Controls.Add(Me.CmbStoreJard2)
@@ -509,9 +500,6 @@ Partial Class frm_salesreportmaker
         Me.lbl_JardSubCat.Name = "lbl_JardSubCat"
         resources.ApplyResources(Me.TabP_SalesStatistics, "TabP_SalesStatistics")
         Me.TabP_SalesStatistics.Controls.Add(Me.GroupBox2)
-        Me.ErrorProviderTime.SetError(Me.TabP_SalesStatistics, resources.GetString("TabP_SalesStatistics.Error"))
-        Me.ErrorProviderTime.SetIconAlignment(Me.TabP_SalesStatistics, CType(resources.GetObject("TabP_SalesStatistics.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        Me.ErrorProviderTime.SetIconPadding(Me.TabP_SalesStatistics, CType(resources.GetObject("TabP_SalesStatistics.IconPadding"), Integer))
         Me.TabP_SalesStatistics.Name = "TabP_SalesStatistics"
         Me.TabP_SalesStatistics.UseVisualStyleBackColor = True
         resources.ApplyResources(Me.GroupBox2, "GroupBox2")

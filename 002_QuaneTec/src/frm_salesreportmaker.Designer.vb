@@ -675,9 +675,6 @@ Partial Class frm_salesreportmaker
         Me.TabP_StaffMeals.Controls.Add(Me.dtpEndStaffMeals)
         Me.TabP_StaffMeals.Controls.Add(Me.lbl_OutEndDate)
         Me.TabP_StaffMeals.Controls.Add(Me.lbl_OutStartDate)
-        Me.ErrorProviderTime.SetError(Me.TabP_StaffMeals, resources.GetString("TabP_StaffMeals.Error"))
-        Me.ErrorProviderTime.SetIconAlignment(Me.TabP_StaffMeals, CType(resources.GetObject("TabP_StaffMeals.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        Me.ErrorProviderTime.SetIconPadding(Me.TabP_StaffMeals, CType(resources.GetObject("TabP_StaffMeals.IconPadding"), Integer))
         Me.TabP_StaffMeals.Name = "TabP_StaffMeals"
         '
         'lblCategoriesStaffMelas
