@@ -64,6 +64,10 @@ Public Class QuaneTecPurchaseReportTests
                               frm.btn_Refresh.PerformClick()
                               Dim invoices = CType(frm.gvAllMasterInvoice.DataSource, DataTable)
                               Assert.Single(invoices.Select("Invoice_No = 8402"))
+                              ' The salesmen's tab binds its lists when opened; its Refresh lists the day's invoices too.
+                              frm.TabControl1.SelectedTab = frm.TabP_RptSalesForSuppliers
+                              frm.btn_Refrsh.PerformClick()
+                              Assert.Single(CType(frm.GvMaster.DataSource, DataTable).Select("Invoice_No = 8402"))
                           End Using
                       End Sub)
     End Sub

@@ -22,6 +22,7 @@ Partial Public Class frm_salesreportmaker
     Private Sub frm_salesreportmaker_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' FirstTime keeps the date handlers from reloading while the screen is filled.
         FirstTime = True
+        ' The screen's queries read its own branch number field.
         LocalBranchNo = variables.LocalBranchNo
         AllowToClick = True
         Dim ds As DataSet = Company.GetCompanyInformations_ByID(1)
