@@ -1,4 +1,4 @@
-Partial Public Class MainForm
+﻿Partial Public Class MainForm
     ''' <summary>
     ''' Opens frm as a child window unless one of its name is already open (that one is brought to
     ''' the front and frm is dropped), then hides the main buttons as the other menu items do.
@@ -20,7 +20,12 @@ Partial Public Class MainForm
         frm.Dispose()
     End Sub
 
-    Private Sub btn_Pucchase_Click(sender As Object, e As EventArgs) Handles btn_Pucchase.Click, فاتورةمشترياتToolStripMenuItem.Click
+    ''' <summary>
+    ''' One purchase screen takes every voucher: the order, the return and the others are chosen on
+    ''' its payment window.
+    ''' </summary>
+    Private Sub btn_Pucchase_Click(sender As Object, e As EventArgs) Handles btn_Pucchase.Click, فاتورةمشترياتToolStripMenuItem.Click,
+        طلبشراءToolStripMenuItem.Click, مردودمشترياتToolStripMenuItem.Click, المشترياتToolStripMenuItem.Click
         Dim frm As New frmPurchase
         frm.dtCashier = dtAdministratorInformation
         frm.ShowDialog()
@@ -151,6 +156,10 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub ادخالالاقساطToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ادخالالاقساطToolStripMenuItem.Click
+        ShowChild(New Frm_Premiums With {.IsDetails = False})
+    End Sub
+
+    Private Sub كشفالاقساطToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles كشفالاقساطToolStripMenuItem.Click
         ShowChild(New Frm_Premiums)
     End Sub
 
@@ -260,5 +269,63 @@ Partial Public Class MainForm
 
     Private Sub مندوبينالمبيعاتToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles مندوبينالمبيعاتToolStripMenuItem.Click
         ShowChild(New Frm_SalesManInfo)
+    End Sub
+
+    Private Sub تسديدذمةموردToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles تسديدذمةموردToolStripMenuItem.Click
+        ShowChild(New frm_PaymentVoucher(0, -1, "", "", ""))
+    End Sub
+
+    Private Sub استعلامالنقدToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles استعلامالنقدToolStripMenuItem.Click
+        ShowChild(New frmReceiptCash With {.nUserIDThatOpenThisForm = My.Settings.UserId})
+    End Sub
+
+    Private Sub btn_PurchaseReportMaker_Click(sender As Object, e As EventArgs) Handles btn_PurchaseReportMaker.Click, التقاريرToolStripMenuItem1.Click
+        ShowChild(New frm_AllPurchasesOfTheCurrentDay)
+    End Sub
+
+    ''' <summary>The sales statistics are a page of the sales report screen, under its right.</summary>
+    Private Sub btn_SalesAccounting_Click(sender As Object, e As EventArgs) Handles btn_SalesAccounting.Click, احصائياتالمبيعاتToolStripMenuItem.Click
+        If Not btn_SalesReport.Enabled Then Exit Sub
+        Dim frm As New frm_salesreportmaker
+        frm.TabControl1.SelectedTab = frm.TabP_SalesStatistics
+        ShowChild(frm)
+    End Sub
+
+    ''' <summary>The scale items are a page of the item card, under its right.</summary>
+    Private Sub ضبطموادالميزانToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ضبطموادالميزانToolStripMenuItem.Click
+        If Not btn_Products.Enabled Then Exit Sub
+        Dim frm As New frm_Products
+        frm.TabControlProducts.SelectedTab = frm.TabP_ScaleItems
+        ShowChild(frm)
+    End Sub
+
+    ''' <summary>
+    ''' Posting to the accounts is done from the account integration page of the settings (shown
+    ''' while setting 217 is on, as the Accounting menu is).
+    ''' </summary>
+    Private Sub الترحيلالىالمحاسبةToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles الترحيلالىالمحاسبةToolStripMenuItem.Click, ترحيلToolStripMenuItem.Click
+        Dim frm As New frm_ProgramSettings
+        frm.integrationTab.SelectedTab = frm.TabP_TabAccountIntegration
+        ShowChild(frm)
+    End Sub
+
+    Private Sub تقريرالانتظارToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles تقريرالانتظارToolStripMenuItem.Click
+        Dim frm As New frm_ProgramSettings
+        frm.integrationTab.SelectedTab = frm.TabP_WatingReport
+        ShowChild(frm)
+    End Sub
+
+    ''' <summary>The agent's contact details are those that the title bar shows.</summary>
+    Private Sub الاتصالبالوكيلToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles الاتصالبالوكيلToolStripMenuItem.Click, الإتصالبالوكيلToolStripMenuItem.Click
+        Using frm As New frm_Msg(Me.Text)
+            frm.ShowDialog()
+        End Using
+    End Sub
+
+    Private Sub btn_KeyBoard_Click(sender As Object, e As EventArgs) Handles btn_KeyBoard.Click
+        If oskProcess Is Nothing OrElse oskProcess.HasExited Then
+            If oskProcess IsNot Nothing Then oskProcess.Close()
+            oskProcess = Process.Start("osk")
+        End If
     End Sub
 End Class
