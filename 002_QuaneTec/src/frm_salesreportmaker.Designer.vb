@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Class frm_salesreportmaker
     Inherits System.Windows.Forms.Form
 
