@@ -328,4 +328,27 @@
             oskProcess = Process.Start("osk")
         End If
     End Sub
+
+    ''' <summary>
+    ''' Keys typed on the main window gather in keyDownStrting, as on the login window's hidden
+    ''' buttons (Backspace clears them); the connection code opens the database connection window.
+    ''' </summary>
+    Private Sub MainForm_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown, MenuStrip1.KeyDown, btnInvoice.KeyDown
+        If e.KeyCode = Keys.Back Then
+            keyDownStrting = ""
+        Else
+            keyDownStrting &= Convert.ToChar(e.KeyValue)
+        End If
+        If keyDownStrting.Trim.ToUpper = Branchs.SetDatabaseConnection Or keyDownStrting.Trim.ToUpper = Branchs.SetDatabaseConnection2 Then
+            keyDownStrting = ""
+            Using frm As New frm_SetDatabaseConnection(False)
+                frm.ShowDialog()
+            End Using
+        End If
+    End Sub
+
+    ''' <summary>Refreshes order screen 1 while it is shown; nothing here starts the timer.</summary>
+    Private Sub TimerScreen1_Tick(sender As Object, e As EventArgs) Handles TimerScreen1.Tick
+        If ofrmOrderSecreen.Visible Then ofrmOrderSecreen.btnExecute_Click()
+    End Sub
 End Class
