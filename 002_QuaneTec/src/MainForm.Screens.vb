@@ -1,13 +1,15 @@
 ﻿Partial Public Class MainForm
     ''' <summary>
     ''' Opens frm as a child window unless one of its name is already open (that one is brought to
-    ''' the front and frm is dropped), then hides the main buttons as the other menu items do.
+    ''' the front and frm is dropped), then hides the main buttons as the other menu items do; they
+    ''' come back when it closes, as gModule.VisibleBtn brings them back for the children that call it.
     ''' </summary>
     Private Sub ShowChild(ByVal frm As Form)
         If IsLoaded(frm.Name) Then
             frm.Dispose()
         Else
             frm.MdiParent = Me
+            AddHandler frm.FormClosed, Sub() VisibleBtn(frm, Me)
             frm.Show()
             UnVisibleBtn()
         End If
