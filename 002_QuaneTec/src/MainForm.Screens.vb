@@ -353,4 +353,18 @@
     Private Sub TimerScreen1_Tick(sender As Object, e As EventArgs) Handles TimerScreen1.Tick
         If ofrmOrderSecreen.Visible Then ofrmOrderSecreen.btnExecute_Click()
     End Sub
+
+    Private Sub صلاحياتالمستخدمينToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles صلاحياتالمستخدمينToolStripMenuItem.Click
+        ShowChild(New Frm_permissions)
+    End Sub
+
+    Private Sub كشفدوامالموظفينToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles كشفدوامالموظفينToolStripMenuItem.Click
+        ShowChild(New frm_Personalreportmaker)
+    End Sub
+
+    Private Sub تسجيلالنسخةToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles تسجيلالنسخةToolStripMenuItem.Click
+        Using frm As New frm_ActivateTheProgram
+            frm.ShowDialog()
+        End Using
+    End Sub
 End Class
