@@ -1026,6 +1026,8 @@ Partial Class frm_Products
         'TabControlProducts
         '
         resources.ApplyResources(Me.TabControlProducts, "TabControlProducts")
+        ' The tab pages name an image key; Mono looks the key up in the tab control's image list, so it needs one.
+        Me.TabControlProducts.ImageList = New System.Windows.Forms.ImageList()
         Me.TabControlProducts.Controls.Add(Me.TabP_MainInfo)
         Me.TabControlProducts.Controls.Add(Me.TabP_Details)
         Me.TabControlProducts.Controls.Add(Me.TabP_ItemBalance)
