@@ -285,19 +285,23 @@
         ShowChild(New frm_AllPurchasesOfTheCurrentDay)
     End Sub
 
-    ''' <summary>The sales statistics are a page of the sales report screen, under its right.</summary>
-    Private Sub btn_SalesAccounting_Click(sender As Object, e As EventArgs) Handles btn_SalesAccounting.Click, احصائياتالمبيعاتToolStripMenuItem.Click
+    ''' <summary>
+    ''' The sales statistics, the stock count and the old (stagnant) items are pages of the sales
+    ''' report screen, under its right.
+    ''' </summary>
+    Private Sub btn_SalesAccounting_Click(sender As Object, e As EventArgs) Handles btn_SalesAccounting.Click, احصائياتالمبيعاتToolStripMenuItem.Click,
+        جردالموادToolStripMenuItem.Click, الموادالراكدةToolStripMenuItem1.Click
         If Not btn_SalesReport.Enabled Then Exit Sub
         Dim frm As New frm_salesreportmaker
-        frm.TabControl1.SelectedTab = frm.TabP_SalesStatistics
+        frm.TabControl1.SelectedTab = If(sender Is جردالموادToolStripMenuItem, frm.TabP_Jard, If(sender Is الموادالراكدةToolStripMenuItem1, frm.TabP_OldItems, frm.TabP_SalesStatistics))
         ShowChild(frm)
     End Sub
 
-    ''' <summary>The scale items are a page of the item card, under its right.</summary>
-    Private Sub ضبطموادالميزانToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ضبطموادالميزانToolStripMenuItem.Click
+    ''' <summary>The scale items and an item's movements are pages of the item card, under its right.</summary>
+    Private Sub ضبطموادالميزانToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ضبطموادالميزانToolStripMenuItem.Click, كشفحركةمادةToolStripMenuItem.Click
         If Not btn_Products.Enabled Then Exit Sub
         Dim frm As New frm_Products
-        frm.TabControlProducts.SelectedTab = frm.TabP_ScaleItems
+        frm.TabControlProducts.SelectedTab = If(sender Is كشفحركةمادةToolStripMenuItem, frm.TabP_ItemTransactions, frm.TabP_ScaleItems)
         ShowChild(frm)
     End Sub
 
