@@ -26,7 +26,7 @@
     ''' One purchase screen takes every voucher: the order, the return and the others are chosen on
     ''' its payment window.
     ''' </summary>
-    Private Sub btn_Pucchase_Click(sender As Object, e As EventArgs) Handles btn_Pucchase.Click, فاتورةمشترياتToolStripMenuItem.Click,
+    Private Sub btn_Pucchase_Click(sender As Object, e As EventArgs) Handles btn_Pucchase.Click, فاتورةمشترياتToolStripMenuItem.Click, _
         طلبشراءToolStripMenuItem.Click, مردودمشترياتToolStripMenuItem.Click, المشترياتToolStripMenuItem.Click
         Dim frm As New frmPurchase
         frm.dtCashier = dtAdministratorInformation
@@ -289,7 +289,7 @@
     ''' The sales statistics, the stock count and the old (stagnant) items are pages of the sales
     ''' report screen, under its right.
     ''' </summary>
-    Private Sub btn_SalesAccounting_Click(sender As Object, e As EventArgs) Handles btn_SalesAccounting.Click, احصائياتالمبيعاتToolStripMenuItem.Click,
+    Private Sub btn_SalesAccounting_Click(sender As Object, e As EventArgs) Handles btn_SalesAccounting.Click, احصائياتالمبيعاتToolStripMenuItem.Click, _
         جردالموادToolStripMenuItem.Click, الموادالراكدةToolStripMenuItem1.Click
         If Not btn_SalesReport.Enabled Then Exit Sub
         Dim frm As New frm_salesreportmaker
