@@ -1,13 +1,15 @@
-Partial Public Class MainForm
+﻿Partial Public Class MainForm
     ''' <summary>
     ''' Opens frm as a child window unless one of its name is already open (that one is brought to
-    ''' the front and frm is dropped), then hides the main buttons as the other menu items do.
+    ''' the front and frm is dropped), then hides the main buttons as the other menu items do; they
+    ''' come back when it closes, as gModule.VisibleBtn brings them back for the children that call it.
     ''' </summary>
     Private Sub ShowChild(ByVal frm As Form)
         If IsLoaded(frm.Name) Then
             frm.Dispose()
         Else
             frm.MdiParent = Me
+            AddHandler frm.FormClosed, Sub() VisibleBtn(frm, Me)
             frm.Show()
             UnVisibleBtn()
         End If
@@ -20,7 +22,12 @@ Partial Public Class MainForm
         frm.Dispose()
     End Sub
 
-    Private Sub btn_Pucchase_Click(sender As Object, e As EventArgs) Handles btn_Pucchase.Click, فاتورةمشترياتToolStripMenuItem.Click
+    ''' <summary>
+    ''' One purchase screen takes every voucher: the order, the return and the others are chosen on
+    ''' its payment window.
+    ''' </summary>
+    Private Sub btn_Pucchase_Click(sender As Object, e As EventArgs) Handles btn_Pucchase.Click, فاتورةمشترياتToolStripMenuItem.Click, _
+        طلبشراءToolStripMenuItem.Click, مردودمشترياتToolStripMenuItem.Click, المشترياتToolStripMenuItem.Click
         Dim frm As New frmPurchase
         frm.dtCashier = dtAdministratorInformation
         frm.ShowDialog()
@@ -151,6 +158,10 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub ادخالالاقساطToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ادخالالاقساطToolStripMenuItem.Click
+        ShowChild(New Frm_Premiums With {.IsDetails = False})
+    End Sub
+
+    Private Sub كشفالاقساطToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles كشفالاقساطToolStripMenuItem.Click
         ShowChild(New Frm_Premiums)
     End Sub
 
@@ -260,5 +271,104 @@ Partial Public Class MainForm
 
     Private Sub مندوبينالمبيعاتToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles مندوبينالمبيعاتToolStripMenuItem.Click
         ShowChild(New Frm_SalesManInfo)
+    End Sub
+
+    Private Sub تسديدذمةموردToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles تسديدذمةموردToolStripMenuItem.Click
+        ShowChild(New frm_PaymentVoucher(0, -1, "", "", ""))
+    End Sub
+
+    Private Sub استعلامالنقدToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles استعلامالنقدToolStripMenuItem.Click
+        ShowChild(New frmReceiptCash With {.nUserIDThatOpenThisForm = My.Settings.UserId})
+    End Sub
+
+    Private Sub btn_PurchaseReportMaker_Click(sender As Object, e As EventArgs) Handles btn_PurchaseReportMaker.Click, التقاريرToolStripMenuItem1.Click
+        ShowChild(New frm_AllPurchasesOfTheCurrentDay)
+    End Sub
+
+    ''' <summary>
+    ''' The sales statistics, the stock count and the old (stagnant) items are pages of the sales
+    ''' report screen, under its right.
+    ''' </summary>
+    Private Sub btn_SalesAccounting_Click(sender As Object, e As EventArgs) Handles btn_SalesAccounting.Click, احصائياتالمبيعاتToolStripMenuItem.Click, _
+        جردالموادToolStripMenuItem.Click, الموادالراكدةToolStripMenuItem1.Click
+        If Not btn_SalesReport.Enabled Then Exit Sub
+        Dim frm As New frm_salesreportmaker
+        frm.TabControl1.SelectedTab = If(sender Is جردالموادToolStripMenuItem, frm.TabP_Jard, If(sender Is الموادالراكدةToolStripMenuItem1, frm.TabP_OldItems, frm.TabP_SalesStatistics))
+        ShowChild(frm)
+    End Sub
+
+    ''' <summary>The scale items and an item's movements are pages of the item card, under its right.</summary>
+    Private Sub ضبطموادالميزانToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ضبطموادالميزانToolStripMenuItem.Click, كشفحركةمادةToolStripMenuItem.Click
+        If Not btn_Products.Enabled Then Exit Sub
+        Dim frm As New frm_Products
+        frm.TabControlProducts.SelectedTab = If(sender Is كشفحركةمادةToolStripMenuItem, frm.TabP_ItemTransactions, frm.TabP_ScaleItems)
+        ShowChild(frm)
+    End Sub
+
+    ''' <summary>
+    ''' Posting to the accounts is done from the account integration page of the settings (shown
+    ''' while setting 217 is on, as the Accounting menu is).
+    ''' </summary>
+    Private Sub الترحيلالىالمحاسبةToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles الترحيلالىالمحاسبةToolStripMenuItem.Click, ترحيلToolStripMenuItem.Click
+        Dim frm As New frm_ProgramSettings
+        frm.integrationTab.SelectedTab = frm.TabP_TabAccountIntegration
+        ShowChild(frm)
+    End Sub
+
+    Private Sub تقريرالانتظارToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles تقريرالانتظارToolStripMenuItem.Click
+        Dim frm As New frm_ProgramSettings
+        frm.integrationTab.SelectedTab = frm.TabP_WatingReport
+        ShowChild(frm)
+    End Sub
+
+    ''' <summary>The agent's contact details are those that the title bar shows.</summary>
+    Private Sub الاتصالبالوكيلToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles الاتصالبالوكيلToolStripMenuItem.Click, الإتصالبالوكيلToolStripMenuItem.Click
+        Using frm As New frm_Msg(Me.Text)
+            frm.ShowDialog()
+        End Using
+    End Sub
+
+    Private Sub btn_KeyBoard_Click(sender As Object, e As EventArgs) Handles btn_KeyBoard.Click
+        If oskProcess Is Nothing OrElse oskProcess.HasExited Then
+            If oskProcess IsNot Nothing Then oskProcess.Close()
+            oskProcess = Process.Start("osk")
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Keys typed on the main window gather in keyDownStrting, as on the login window's hidden
+    ''' buttons (Backspace clears them); the connection code opens the database connection window.
+    ''' </summary>
+    Private Sub MainForm_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown, MenuStrip1.KeyDown, btnInvoice.KeyDown
+        If e.KeyCode = Keys.Back Then
+            keyDownStrting = ""
+        Else
+            keyDownStrting &= Convert.ToChar(e.KeyValue)
+        End If
+        If keyDownStrting.Trim.ToUpper = Branchs.SetDatabaseConnection Or keyDownStrting.Trim.ToUpper = Branchs.SetDatabaseConnection2 Then
+            keyDownStrting = ""
+            Using frm As New frm_SetDatabaseConnection(False)
+                frm.ShowDialog()
+            End Using
+        End If
+    End Sub
+
+    ''' <summary>Refreshes order screen 1 while it is shown; nothing here starts the timer.</summary>
+    Private Sub TimerScreen1_Tick(sender As Object, e As EventArgs) Handles TimerScreen1.Tick
+        If ofrmOrderSecreen.Visible Then ofrmOrderSecreen.btnExecute_Click()
+    End Sub
+
+    Private Sub صلاحياتالمستخدمينToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles صلاحياتالمستخدمينToolStripMenuItem.Click
+        ShowChild(New Frm_permissions)
+    End Sub
+
+    Private Sub كشفدوامالموظفينToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles كشفدوامالموظفينToolStripMenuItem.Click
+        ShowChild(New frm_Personalreportmaker)
+    End Sub
+
+    Private Sub تسجيلالنسخةToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles تسجيلالنسخةToolStripMenuItem.Click
+        Using frm As New frm_ActivateTheProgram
+            frm.ShowDialog()
+        End Using
     End Sub
 End Class
