@@ -4,6 +4,7 @@
 # files that an installation brings: pos.txt (point 1), "Setup mass.txt" (1: run the first-run
 # wizard, which creates the database on the SQL Server stand-in and writes CS.txt),
 # LoginLanguage.txt (1 English, 2 Arabic) and Tos.txt ("server" only on the head-office machine).
+# The program writes and reads dates day first, as the tills' regional format does: en-GB here.
 set -euo pipefail
 root="$(cd "$(dirname "$0")/.." && pwd)"
 dotnet build "$root/002_QuaneTec/src/QuaneTec.vbproj" -v q -nologo >/dev/null
@@ -13,6 +14,6 @@ cd "$root/002_QuaneTec/src/bin/Debug"
 [ -f "Setup mass.txt" ] || printf '1' > "Setup mass.txt"
 [ -f Tos.txt ] || printf 'till' > Tos.txt
 [ -f LoginLanguage.txt ] || printf '%s' "${POS_LANGUAGE:-1}" > LoginLanguage.txt
-export MONO_IOMAP=all PATH="$root/stubs/Programs:$PATH" POS_SPOOL="${POS_SPOOL:-$PWD/spool}"
+export LANG=en_GB.UTF-8 MONO_IOMAP=all PATH="$root/stubs/Programs:$PATH" POS_SPOOL="${POS_SPOOL:-$PWD/spool}"
 cp -f "$root/stubs/Programs/opendrw" . 2>/dev/null || true
 if [ -n "${DISPLAY:-}" ]; then exec mono QuaneTec.exe; else exec xvfb-run -a mono QuaneTec.exe; fi
