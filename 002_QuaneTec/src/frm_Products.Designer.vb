@@ -1026,8 +1026,7 @@ Partial Class frm_Products
         'TabControlProducts
         '
         resources.ApplyResources(Me.TabControlProducts, "TabControlProducts")
-        ' The pages name image keys; Mono's TabPage looks a key up in its TabControl's image list and
-        ' fails when there is none, so the tabs get an empty one.
+        ' The tab pages name an image key; Mono looks the key up in the tab control's image list, so it needs one.
         Me.TabControlProducts.ImageList = New System.Windows.Forms.ImageList()
         Me.TabControlProducts.Controls.Add(Me.TabP_MainInfo)
         Me.TabControlProducts.Controls.Add(Me.TabP_Details)
