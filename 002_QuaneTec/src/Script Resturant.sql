@@ -388,28 +388,28 @@ CREATE TABLE [dbo].[Combo_Items] (
 );
 GO
 CREATE TABLE [dbo].[Company_Informations] (
-    [BranchNote] nvarchar(255) NULL,
-    [Comp_Address] nvarchar(255) NULL,
-    [Comp_AName] nvarchar(255) NULL,
-    [Comp_Email] nvarchar(255) NULL,
-    [Comp_EName] nvarchar(255) NULL,
-    [Comp_Fax] nvarchar(255) NULL,
     [Comp_ID] int NULL DEFAULT 0,
-    [Comp_Logo] varbinary(max) NULL,
-    [Comp_Logos] varbinary(max) NULL,
-    [Comp_Phone] nvarchar(255) NULL,
+    [Comp_AName] nvarchar(255) NULL,
+    [Comp_EName] nvarchar(255) NULL,
     [Comp_ShortName] nvarchar(255) NULL,
-    [Comp_UnderTax] bit NULL DEFAULT 0,
+    [Comp_Address] nvarchar(255) NULL,
+    [Comp_Phone] nvarchar(255) NULL,
+    [Comp_Fax] nvarchar(255) NULL,
     [Comp_Website] nvarchar(255) NULL,
-    [CompanyNote] nvarchar(255) NULL,
-    [ExpirationMaintenanceDate] datetime NULL,
-    [IncomeSourceSequence] nvarchar(255) NULL,
-    [Report_Footer] nvarchar(255) NULL,
-    [Report_Header] nvarchar(255) NULL,
-    [Service_Percent] float NULL DEFAULT 0,
-    [Start_WorkDate] datetime NULL,
-    [Tax_Date] datetime NULL,
+    [Comp_Email] nvarchar(255) NULL,
+    [Comp_Logo] varbinary(max) NULL,
+    [Comp_UnderTax] bit NULL DEFAULT 0,
     [Tax_Number] nvarchar(255) NULL,
+    [Tax_Date] datetime NULL,
+    [Start_WorkDate] datetime NULL,
+    [Report_Header] nvarchar(255) NULL,
+    [Report_Footer] nvarchar(255) NULL,
+    [Service_Percent] float NULL DEFAULT 0,
+    [ExpirationMaintenanceDate] datetime NULL,
+    [CompanyNote] nvarchar(255) NULL,
+    [BranchNote] nvarchar(255) NULL,
+    [IncomeSourceSequence] nvarchar(255) NULL,
+    [Comp_Logos] varbinary(max) NULL,
     [CompID] int NULL DEFAULT 1,
     [BranchID] int NULL DEFAULT 1
 );
@@ -2680,6 +2680,13 @@ BEGIN
     VALUES (1, @i, N'Setting ' + CAST(@i AS nvarchar(10)), N'0', NULL, 1, 1);
     SET @i = @i + 1;
 END
+-- Setting 195 (arrSetting(194)) is the point's currency, a CurrencySetting row; the sales screen
+-- shows its code beside the totals. Setting 240 is the font size of the sales screen's customer list.
+UPDATE SettingsProgram SET Status = N'1' WHERE ID = 195;
+UPDATE SettingsProgram SET Status = N'12' WHERE ID = 240;
+INSERT INTO CurrencySetting (CurrencyID, CurrencyCode, EnglishCurrencyName, EnglishPluralCurrencyName, EnglishCurrencyPartName,
+    EnglishPluralCurrencyPartName, Arabic1CurrencyName, Arabic1CurrencyPartName, PartPrecision)
+VALUES (1, N'JD', N'Dinar', N'Dinars', N'Fils', N'Fils', N'دينار', N'فلس', N'3');
 INSERT INTO PaymentsTypes (Pymnt_Type_ID, ADesc, EDesc) VALUES
  (1, N'نقدي', N'Cash'), (2, N'نقدي 2', N'Cash 2'), (3, N'فيزا', N'Visa'), (4, N'ماستر', N'Master'),
  (5, N'شيك', N'Cheque'), (6, N'قسيمة هدية', N'Gift'), (7, N'آجل', N'Credit'), (8, N'متعدد', N'Multi'),
@@ -2687,14 +2694,19 @@ INSERT INTO PaymentsTypes (Pymnt_Type_ID, ADesc, EDesc) VALUES
  (12, N'ديسكفر', N'Discover Card'), (13, N'نقاط', N'Points');
 INSERT INTO OrderType (No, ADesc, EDesc) VALUES (1, N'سفري', N'Takeaway'), (2, N'طلب من السيارة', N'Drive Thru'), (3, N'توصيل', N'Delivery'), (4, N'طلب إلكتروني', N'API');
 INSERT INTO UserGroups (UserGroup_ID, UserGroup_ADesc, UserGroup_EDesc, CompID, BranchID) VALUES (1, N'مدير', N'Admin', 1, 1), (2, N'كاشير', N'Cashier', 1, 1);
-INSERT INTO Users (Users_ID, User_Login_Name, User_Full_Name, User_Pw, User_Group_No, User_Status, Language_ID, CompID, BranchID)
-VALUES (1, N'admin', N'Admin', N'1', 1, 1, 1, 1, 1);
+INSERT INTO Users (Users_ID, User_Login_Name, User_Full_Name, User_Pw, User_Group_No, User_Status, Language_ID, Phone_No, Email_Address, Address,
+    User_Birthdate, Hired_Date, img_Path, EndShift, CompID, BranchID)
+VALUES (1, N'admin', N'Admin', N'1', 1, 1, 1, N'', N'', N'', GETDATE(), GETDATE(), N'', 0, 1, 1);
 INSERT INTO UserPremissions (User_ID, CompID, BranchID, AllowOpenCash, AllowStaffOperation, AllowSampleOperation, AllowReturnProductOperation,
     AllowWastedOperation, AllowDiscounOperation, AllowPrintInvoice, AllowPremissionsEdit, AllowPremissionDelete, AllowPremissionAdd,
     AllowReceiptVouchaers, AllowAddNewItem, AllowPrintProforma, AllowChangePrice, AllowEDitPriceCustomer, AllowChangeSalePrice, ChangeTotal,
     PrintGiftVoucher, AddIssues, AddPurchases, AddReceipts, AddReturnPurchases, AddTransfer, PrintBarcode, GetBackup, OperSalesReport,
-    ChangePermitions, AllowManufacturingQty, Gifts, ReceivablesSales, ShowStoreSale, ShowProducts, AllowTaxFree, OnlyReturnProcess, MaxDiscoun_Per)
-VALUES (1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 0, N'100');
+    ChangePermitions, AllowManufacturingQty, Gifts, ReceivablesSales, ShowStoreSale, ShowProducts, AllowTaxFree, OnlyReturnProcess, MaxDiscoun_Per,
+    StaffMeals_Password, Sample_Password, ReturnProduct_Password, DeleteItemOfGrid_Password, OpenCash_Password, Wasted_Password, PrintInvoice,
+    ReceiptVouchaers, PWAddNewItem, PrintProforma, ChangePrice, PasswordChangeSalePrice, ExitFromSalesScreen, PasswordDeleteItems, PwdChangeQty,
+    PWDBtnSplit, NoRePrintInvoices, Gifts_Valus)
+VALUES (1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 0, N'100',
+    N'', N'', N'', N'', N'', N'', N'', N'', N'', N'', N'', N'', N'', N'', N'', N'', N'0', 0);
 INSERT INTO Customers (Cust_ID, Cust_Name, Cust_Grp_No, Cust_Status_No, CompID, BranchID, Register_Date) VALUES (1, N'Cash customer', 1, 1, 1, 1, GETDATE());
 INSERT INTO CustomersGroups (Cust_Group_ID, Cust_Group_Name, Cust_Group_NameEng, Cust_Group_Status, Cust_Group_Discount, CompID, BranchID) VALUES (1, N'عام', N'General', 1, 0, 1, 1);
 INSERT INTO CustomersGroups_Status (CustGrp_Status_ID, CustGrp_Status_Desc, CompID, BranchID) VALUES (1, N'Active', 1, 1), (2, N'Inactive', 1, 1);
