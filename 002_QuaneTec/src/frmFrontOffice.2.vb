@@ -7,6 +7,47 @@ Partial Public Class frmFrontOffice
 
     ''For List Menu
 
+    ''' <summary>
+    ''' One button per visible group, right to left, as many to a row as the panel holds; a click
+    ''' lists the group's items (DynamicButtonGroup_Click). Combo groups get no click handler.
+    ''' </summary>
+    Private Sub CreateGroupAndAddToPanel()
+        Dim resTable As DataTable = POSBuissnes.Rest.dtGetGroupOfItems(LocalBranchNo, CompID)
+        Dim PerRow As Integer = Math.Max(1, (groupItemPNL.Size.Width - 2) \ 95)
+        groupItemPNL.Controls.Clear()
+        For i = 0 To resTable.Rows.Count - 1
+            Dim n As New Button
+            If resTable.Rows(i)("Sub_Cat_Image").ToString.Length > 0 Then
+                Try
+                    n.BackgroundImage = Image.FromFile(mypath.FullName + "\Images\" & resTable.Rows(i)("Sub_Cat_Image"))
+                    n.BackgroundImageLayout = ImageLayout.Stretch
+                    n.FlatStyle = FlatStyle.Flat
+                Catch
+                    n.FlatStyle = FlatStyle.Standard
+                End Try
+            End If
+            n.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold)
+            n.Name = resTable.Rows(i)("Sub_Cat_ID")
+            n.Size = New System.Drawing.Size(75, 61)
+            n.UseVisualStyleBackColor = True
+            n.Location = New System.Drawing.Point(groupItemPNL.Size.Width - 97 - 95 * (i Mod PerRow), 5 + 75 * (i \ PerRow))
+            Dim lb As New Label
+            lb.Font = n.Font
+            lb.Name = "lbl" & resTable.Rows(i)("Sub_Cat_ID")
+            lb.Size = New System.Drawing.Size(75, 14)
+            lb.TextAlign = ContentAlignment.MiddleCenter
+            lb.BackColor = Color.FromArgb(arrSetting(63).ToString)
+            lb.ForeColor = Color.FromArgb(arrSetting(68).ToString)
+            lb.Text = resTable.Rows(i)(If(InterfaceLanguage = InterfaceArabic, "Sub_Cat_ADesc", "Sub_Cat_EDesc")).ToString
+            lb.Location = New System.Drawing.Point(n.Left, n.Top + 61)
+            If Not resTable.Rows(i)("IsCombo") Then
+                AddHandler n.Click, AddressOf DynamicButtonGroup_Click
+            End If
+            groupItemPNL.Controls.Add(n)
+            groupItemPNL.Controls.Add(lb)
+        Next
+        ComboNameForFlaver = ""
+    End Sub
 
     Private Sub CreateItemOfGroupAndAddToPanel()
         itemOfGroupPNL.VerticalScroll.Visible = False

@@ -56,6 +56,54 @@ Partial Public Class frmFrontOffice
             DtPriceCombo.Rows.InsertAt(PriceGift, 3)
         End If
     End Sub
+
+    ''' <summary>
+    ''' Loads what the screen reads before the first sale: the company's tax flag, the point and its
+    ''' settings and colours, the currency, the group buttons, the customers, the cashier's rights,
+    ''' the stores and the price types. dtCashier is set by whoever opens the screen.
+    ''' </summary>
+    Private Sub frmFrontOffice_Load(sender As Object, e As EventArgs) Handles Me.Load
+        Dim ds As DataSet = Company.GetCompanyInformations_ByID(1)
+        If ds.Tables(0).Rows.Count > 0 Then
+            ' Column 10 of the company row (Comp_UnderTax) marks whether company prices include tax.
+            CompanyIncludeTax = ds.Tables(0).Rows(0).Item(10).ToString
+        End If
+        ' PointNumber must be set before fillFromColors, which loads the settings of that point.
+        PointNumber = CInt(Expense.SelectAll_PointSales(LocalBranchNo, CompID).Rows(0).Item("Point_ID").ToString)
+        fillFromColors()
+        oShared = New POSBuissnes.A_SharedClass
+        stCompInfo = oShared.Get_CompanyInfo()
+        stPoint = oShared.Get_PointInfo()
+        ' Setting 194 is the currency chosen in the program settings.
+        MainCurrency = New CurrencyInfo(Val(arrSetting(194))).CurrencyCode
+        CreateGroupAndAddToPanel()
+        dtInformation = New DataTable
+        oHold_Table = New Hold_Table
+
+        FillAllSettings()
+        ' The handlers are attached once the customers are bound and the currency is known, so
+        ' binding and the designer's label texts do not fire them.
+        AddHandler cmdCustumerName.SelectedIndexChanged, AddressOf cmdCustumerName_SelectedValueChanged
+        AddHandler lblDISCUNTTOTAL.TextChanged, AddressOf lblDISCUNTTOTAL_TextChanged
+        AddHandler lblSubTotal.TextChanged, AddressOf lblSubTotal_TextChanged
+
+        ' The cashier picker (read by returns) lists the branch's cashiers and shows who logged in.
+        cmbCashier.DataSource = User.GetAll_CasherInformations(LocalBranchNo, CompID).Tables(0)
+        cmbCashier.DisplayMember = "User_Full_Name"
+        cmbCashier.ValueMember = "Users_ID"
+        cmbCashier.SelectedValue = dtCashier.Rows(0)("Users_ID")
+        ' The sales store is what the invoice is saved against (cmbStore.SelectedValue).
+        StoreNo = Rest.GetSalesStore()
+        cmbStore.DataSource = Store.GetAll_StoreInformations(CompID, LocalBranchNo).Tables(0)
+        cmbStore.DisplayMember = If(InterfaceLanguage = InterfaceArabic, "Store_AName", "Store_EName")
+        cmbStore.ValueMember = "Store_ID"
+        cmbStore.SelectedValue = StoreNo
+        FillTypePrice()
+        ' The first price level, as after every sale.
+        TypePrice = 1
+        ResetLabels()
+        tbBarCode.Focus()
+    End Sub
     Private Sub frmFrontOffice_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
         If ActiveScreens = True Then

@@ -54,6 +54,7 @@ Partial Class frmFrontOffice
         Me.DataColumn11 = New System.Data.DataColumn()
         Me.DataColumn12 = New System.Data.DataColumn()
         Me.DataColumn13 = New System.Data.DataColumn()
+        Me.P_Current_Qnty = New System.Data.DataColumn()
         Me.DataColumn14 = New System.Data.DataColumn()
         Me.DataColumn15 = New System.Data.DataColumn()
         Me.DataColumn16 = New System.Data.DataColumn()
@@ -1162,6 +1163,7 @@ Partial Class frmFrontOffice
         '
         'Col_CurrentQntyItem
         '
+        Me.Col_CurrentQntyItem.DataPropertyName = "P_Current_Qnty"
         Me.Col_CurrentQntyItem.HeaderText = "CurrentQntyItem"
         Me.Col_CurrentQntyItem.Name = "Col_CurrentQntyItem"
         Me.Col_CurrentQntyItem.ReadOnly = True
@@ -1379,7 +1381,7 @@ Partial Class frmFrontOffice
         '
         Me.dtsAllTable.DataSetName = "NewDataSet"
         Me.dtsAllTable.Tables.AddRange(New System.Data.DataTable() {Me.DataTable1})
-        Me.DataTable1.Columns.AddRange(New System.Data.DataColumn() {Me.ItemName, Me.Barcode, Me.IndexRow, Me.DataColumn1, Me.DiscountV, Me.TaxV, Me.ServicesV, Me.Services, Me.Discount, Me.P_ID, Me.G_ID, Me.Price_Type, Me.Unit_No, Me.P_Cost, Me.NumberOfPrint, Me.OldHoldNumber, Me.QtyInHold, Me.DataColumn2, Me.DataColumn3, Me.DataColumn5, Me.DataColumn6, Me.DataColumn7, Me.DataColumn8, Me.DataColumn9, Me.DataColumn10, Me.DataColumn11, Me.DataColumn12, Me.DataColumn13})
+        Me.DataTable1.Columns.AddRange(New System.Data.DataColumn() {Me.ItemName, Me.Barcode, Me.IndexRow, Me.DataColumn1, Me.DiscountV, Me.TaxV, Me.ServicesV, Me.Services, Me.Discount, Me.P_ID, Me.G_ID, Me.Price_Type, Me.Unit_No, Me.P_Cost, Me.NumberOfPrint, Me.OldHoldNumber, Me.QtyInHold, Me.DataColumn2, Me.DataColumn3, Me.DataColumn5, Me.DataColumn6, Me.DataColumn7, Me.DataColumn8, Me.DataColumn9, Me.DataColumn10, Me.DataColumn11, Me.DataColumn12, Me.DataColumn13, Me.P_Current_Qnty})
         Me.DataTable1.TableName = "SaleItems"
         Me.dsInformastionserial2.DataSetName = "NewDataSet"
         Me.dsInformastionserial2.Tables.AddRange(New System.Data.DataTable() {Me.DataTable2})
@@ -1438,6 +1440,7 @@ Partial Class frmFrontOffice
         Me.DataColumn12.DataType = GetType(Double)
         Me.DataColumn13.ColumnName = "EBT"
         Me.DataColumn13.DataType = GetType(Boolean)
+        Me.P_Current_Qnty.ColumnName = "P_Current_Qnty"
         Me.SerialNumberID.ColumnName = "SerialNumberID"
         Me.ProdactID.ColumnName = "ProdactID"
         Me.Tran.ColumnName = "Tran"
@@ -1552,6 +1555,7 @@ Partial Class frmFrontOffice
     Friend WithEvents DataColumn11 As System.Data.DataColumn
     Friend WithEvents DataColumn12 As System.Data.DataColumn
     Friend WithEvents DataColumn13 As System.Data.DataColumn
+    Friend WithEvents P_Current_Qnty As System.Data.DataColumn
     Friend WithEvents DataColumn14 As System.Data.DataColumn
     Friend WithEvents DataColumn15 As System.Data.DataColumn
     Friend WithEvents DataColumn16 As System.Data.DataColumn
