@@ -1,21 +1,54 @@
 Imports System.IO
+Imports POSDataAccess
 Imports QuaneTec
 
 ' The sales screen, created as the main window's Invoice button creates it and shown modeless.
 <Collection("WizardDatabase")>
 Public Class QuaneTecFrontOfficeTests
+    Private ReadOnly db As WizardDatabase
+
     Public Sub New(db As WizardDatabase)
+        Me.db = db
         Directory.SetCurrentDirectory(db.Folder)
+        File.WriteAllText(Path.Combine(db.Folder, "Tos.txt"), "till")
     End Sub
 
     <Fact>
     Public Sub NumberButtonsTypeTheQuantityOfTheNextItem()
         Screens.OnSta(Sub()
                           Using frm As New frmFrontOffice
+                              frm.dtCashier = UserData.SelectUserInformations_ByIDAndPassword(1, "1", 1, 1).Tables(0)
                               frm.Show()
                               frm.btn_Two.PerformClick()
                               frm.btn_Five.PerformClick()
                               Assert.Equal("25", frm.lblQtyInBuffer.Text)
+                          End Using
+                      End Sub)
+    End Sub
+
+    ' A cashier saved as the user card saves one opens the screen as the login opens it (its Load
+    ' reads the cashier's rights) and sells an item by its barcode.
+    <Fact>
+    Public Sub CashierOpensTheSalesScreenAndSellsAnItemByBarcode()
+        UserData.AddUser(21, "sara", "1", "Sara", 2, 1, "", "", "", Date.Today, Date.Today, 1, "", 1, 0, 1, 1)
+        UserData.AddUserPermission(21, "", "", "", "", "10", "", False, "", False, False, False, False, True, True, "", False, False, False, "", False,
+                                   "", False, "", False, "", False, False, False, "", False, False, False, False, False, False, False, False, False,
+                                   "", False, "", False, False, False, 0, False, False, False, False, "", "0", 1, 1, False)
+        db.Scalar("INSERT INTO SubCategories (Sub_Cat_ID, Sub_Cat_ADesc, Sub_Cat_EDesc, Cat_No, IsVisible, IsCombo, CompID, BranchID) VALUES (92, N'Drinks', N'Drinks', 1, 1, 0, 1, 1)")
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_SubCat_No, P_Cat_No, P_Unit_No, P_Tax, P_Price1, P_Cost, P_Current_Qnty, P_IsActive, P_IsVisible, CompID, BranchID) VALUES (N'9201', N'9201', N'Tea', N'Tea', 92, 1, 1, 1, 5, 2, 10, 1, 1, 1, 1)")
+        Screens.OnSta(Sub()
+                          Using frm As New frmFrontOffice
+                              frm.dtCashier = POSBuissnes.User.GetUserInformations_ByIDAndPassword(21, "1", 1, 1).Tables(0)
+                              frm.Show()
+                              Assert.Equal("Sara", frm.cmbCashier.Text)
+                              Assert.False(frm.btn_OpenCash.Visible)
+                              Assert.True(frm.groupItemPNL.Controls.ContainsKey("92"))
+                              frm.tbBarCode.Text = "9201"
+                              frm.AddProductToGVByBarcode(False)
+                              Assert.Equal(1, frm.nformationOFOrdersGV.Rows.Count)
+                              Assert.Equal("Tea", frm.nformationOFOrdersGV.Rows(0).Cells("Col_Column1").Value)
+                              Assert.Equal(5.0, CDbl(frm.nformationOFOrdersGV.Rows(0).Cells("Col_Column2").Value))
+                              Assert.Equal("5.000 JD", frm.lblSubTotal.Text)
                           End Using
                       End Sub)
     End Sub
