@@ -2684,6 +2684,11 @@ END
 -- shows its code beside the totals. Setting 240 is the font size of the sales screen's customer list.
 UPDATE SettingsProgram SET Status = N'1' WHERE ID = 195;
 UPDATE SettingsProgram SET Status = N'12' WHERE ID = 240;
+-- Settings 58 to 82 and 94 are the sales screen's colours (ARGB as text, read by fillFromColors):
+-- white panels and rows, black text, navy selected rows with white text.
+UPDATE SettingsProgram SET Status = N'-1' WHERE ID BETWEEN 58 AND 82;
+UPDATE SettingsProgram SET Status = N'-16777216' WHERE ID IN (59, 60, 63, 66, 67, 69, 71, 73, 75, 77, 94);
+UPDATE SettingsProgram SET Status = N'-16777088' WHERE ID IN (80, 81);
 INSERT INTO CurrencySetting (CurrencyID, CurrencyCode, EnglishCurrencyName, EnglishPluralCurrencyName, EnglishCurrencyPartName,
     EnglishPluralCurrencyPartName, Arabic1CurrencyName, Arabic1CurrencyPartName, PartPrecision)
 VALUES (1, N'JD', N'Dinar', N'Dinars', N'Fils', N'Fils', N'دينار', N'فلس', N'3');
