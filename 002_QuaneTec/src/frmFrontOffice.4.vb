@@ -79,6 +79,7 @@ Partial Public Class frmFrontOffice
         CreateGroupAndAddToPanel()
         dtInformation = New DataTable
         oHold_Table = New Hold_Table
+        oInvoice = New Invoice
 
         FillAllSettings()
         ' The handlers are attached once the customers are bound and the currency is known, so
@@ -99,8 +100,11 @@ Partial Public Class frmFrontOffice
         cmbStore.ValueMember = "Store_ID"
         cmbStore.SelectedValue = StoreNo
         FillTypePrice()
-        ' The first price level, as after every sale.
+        ' The screen starts ready for a sale at the first price level, as after every sale.
         TypePrice = 1
+        bAllowCallingbtn_Total_Click = True
+        AllowToSaveInvoice = True
+        AllowIncreaseQty = True
         ResetLabels()
         tbBarCode.Focus()
     End Sub

@@ -755,7 +755,7 @@ Partial Class frmFrontOffice
         '
         'tmsPayment
         '
-        Me.tmsPayment.Text = "tmsPayment"
+        Me.tmsPayment.Text = "Cash"
         Me.tmsPayment.Name = "tmsPayment"
         '
         'tmsCash
@@ -765,7 +765,7 @@ Partial Class frmFrontOffice
         '
         'tmsChange
         '
-        Me.tmsChange.Text = "tmsChange"
+        Me.tmsChange.Text = "Cash"
         Me.tmsChange.Name = "tmsChange"
         '
         'tmsVisa

@@ -132,7 +132,9 @@ Partial Public Class frmFrontOffice
     ''' </summary>
     Private Function DiscountGroupCust(ByVal CustID As Object) As Double
         Dim dt As DataTable = CustomerGroup.SelectGroupInformations_ByCustID(CustID, CompID, LocalBranchNo)
-        If dt.Rows.Count = 0 OrElse IsDBNull(dt.Rows(0)("Cust_Group_Discount")) Then Return 0
+        If dt.Rows.Count = 0 Then Return 0
+        dt = CustomerGroup.GetCustomerGroup_ByID(dt.Rows(0)("Cust_Grp_No"), CompID, LocalBranchNo).Tables(0)
+        If dt.Rows.Count = 0 Then Return 0
         Return Val(dt.Rows(0)("Cust_Group_Discount").ToString)
     End Function
 
