@@ -27,7 +27,7 @@ Public Class QuaneTecFrontOfficeTests
     End Sub
 
     ' A cashier saved as the user card saves one opens the screen as the login opens it (its Load
-    ' reads the cashier's rights) and sells an item by its barcode.
+    ' reads the cashier's rights) and sells an item by its barcode up to the payment screen.
     <Fact>
     Public Sub CashierOpensTheSalesScreenAndSellsAnItemByBarcode()
         UserData.AddUser(21, "sara", "1", "Sara", 2, 1, "", "", "", Date.Today, Date.Today, 1, "", 1, 0, 1, 1)
@@ -49,6 +49,13 @@ Public Class QuaneTecFrontOfficeTests
                               Assert.Equal("Tea", frm.nformationOFOrdersGV.Rows(0).Cells("Col_Column1").Value)
                               Assert.Equal(5.0, CDbl(frm.nformationOFOrdersGV.Rows(0).Cells("Col_Column2").Value))
                               Assert.Equal("5.000 JD", frm.lblSubTotal.Text)
+                              Dim paying As frmPayment2 = Nothing
+                              Screens.WhenOpen(Of frmPayment2)(Sub(p)
+                                                                   paying = p
+                                                                   p.Close()
+                                                               End Sub)
+                              frm.btn_Total.PerformClick()
+                              Assert.NotNull(paying)
                           End Using
                       End Sub)
     End Sub
