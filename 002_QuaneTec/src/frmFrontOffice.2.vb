@@ -8,12 +8,11 @@ Partial Public Class frmFrontOffice
     ''For List Menu
 
     ''' <summary>
-    ''' One button per visible group, right to left, as many to a row as the panel holds; a click
+    ''' One button per visible group, right to left, six to a row; a click
     ''' lists the group's items (DynamicButtonGroup_Click). Combo groups get no click handler.
     ''' </summary>
     Private Sub CreateGroupAndAddToPanel()
         Dim resTable As DataTable = POSBuissnes.Rest.dtGetGroupOfItems(LocalBranchNo, CompID)
-        Dim PerRow As Integer = Math.Max(1, (groupItemPNL.Size.Width - 2) \ 95)
         groupItemPNL.Controls.Clear()
         For i = 0 To resTable.Rows.Count - 1
             Dim n As New Button
@@ -26,15 +25,15 @@ Partial Public Class frmFrontOffice
                     n.FlatStyle = FlatStyle.Standard
                 End Try
             End If
-            n.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold)
+            n.Font = New System.Drawing.Font("Arial", 10.0!, System.Drawing.FontStyle.Regular)
             n.Name = resTable.Rows(i)("Sub_Cat_ID")
             n.Size = New System.Drawing.Size(75, 61)
             n.UseVisualStyleBackColor = True
-            n.Location = New System.Drawing.Point(groupItemPNL.Size.Width - 97 - 95 * (i Mod PerRow), 5 + 75 * (i \ PerRow))
+            n.Location = New System.Drawing.Point(475 - 95 * (i Mod 6), 5 + 85 * (i \ 6))
             Dim lb As New Label
             lb.Font = n.Font
             lb.Name = "lbl" & resTable.Rows(i)("Sub_Cat_ID")
-            lb.Size = New System.Drawing.Size(75, 14)
+            lb.Size = New System.Drawing.Size(75, 18)
             lb.TextAlign = ContentAlignment.MiddleCenter
             lb.BackColor = Color.FromArgb(arrSetting(63).ToString)
             lb.ForeColor = Color.FromArgb(arrSetting(68).ToString)
