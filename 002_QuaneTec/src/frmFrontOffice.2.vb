@@ -8,8 +8,8 @@ Partial Public Class frmFrontOffice
     ''For List Menu
 
     ''' <summary>
-    ''' One button per visible group, right to left, six to a row; a click
-    ''' lists the group's items (DynamicButtonGroup_Click). Combo groups get no click handler.
+    ''' One button per visible group, right to left, six to a row; a click lists the group's items
+    ''' (DynamicButtonGroup_Click). Combo groups get no click handler.
     ''' </summary>
     Private Sub CreateGroupAndAddToPanel()
         Dim resTable As DataTable = POSBuissnes.Rest.dtGetGroupOfItems(LocalBranchNo, CompID)
