@@ -2685,6 +2685,18 @@ END
 UPDATE SettingsProgram SET Status = N'1' WHERE ID IN (114, 130);
 -- Company 1, which the wizard's company step updates and the reports join to their rows.
 INSERT INTO Company_Informations (Comp_ID, CompID, BranchID) VALUES (1, 1, 1);
+-- Setting 195 (arrSetting(194)) is the point's currency, a CurrencySetting row; the sales screen
+-- shows its code beside the totals. Setting 240 is the font size of the sales screen's customer list.
+UPDATE SettingsProgram SET Status = N'1' WHERE ID = 195;
+UPDATE SettingsProgram SET Status = N'12' WHERE ID = 240;
+-- Settings 58 to 82 and 94 are the sales screen's colours (ARGB as text, read by fillFromColors):
+-- white panels and rows, black text, navy selected rows with white text.
+UPDATE SettingsProgram SET Status = N'-1' WHERE ID BETWEEN 58 AND 82;
+UPDATE SettingsProgram SET Status = N'-16777216' WHERE ID IN (59, 60, 63, 66, 67, 69, 71, 73, 75, 77, 94);
+UPDATE SettingsProgram SET Status = N'-16777088' WHERE ID IN (80, 81);
+INSERT INTO CurrencySetting (CurrencyID, CurrencyCode, EnglishCurrencyName, EnglishPluralCurrencyName, EnglishCurrencyPartName,
+    EnglishPluralCurrencyPartName, Arabic1CurrencyName, Arabic1CurrencyPartName, PartPrecision)
+VALUES (1, N'JD', N'Dinar', N'Dinars', N'Fils', N'Fils', N'دينار', N'فلس', N'3');
 INSERT INTO PaymentsTypes (Pymnt_Type_ID, ADesc, EDesc) VALUES
  (1, N'نقدي', N'Cash'), (2, N'نقدي 2', N'Cash 2'), (3, N'فيزا', N'Visa'), (4, N'ماستر', N'Master'),
  (5, N'شيك', N'Cheque'), (6, N'قسيمة هدية', N'Gift'), (7, N'آجل', N'Credit'), (8, N'متعدد', N'Multi'),
@@ -2692,14 +2704,19 @@ INSERT INTO PaymentsTypes (Pymnt_Type_ID, ADesc, EDesc) VALUES
  (12, N'ديسكفر', N'Discover Card'), (13, N'نقاط', N'Points');
 INSERT INTO OrderType (No, ADesc, EDesc) VALUES (1, N'سفري', N'Takeaway'), (2, N'طلب من السيارة', N'Drive Thru'), (3, N'توصيل', N'Delivery'), (4, N'طلب إلكتروني', N'API');
 INSERT INTO UserGroups (UserGroup_ID, UserGroup_ADesc, UserGroup_EDesc, CompID, BranchID) VALUES (1, N'مدير', N'Admin', 1, 1), (2, N'كاشير', N'Cashier', 1, 1);
-INSERT INTO Users (Users_ID, User_Login_Name, User_Full_Name, User_Pw, User_Group_No, User_Status, Language_ID, CompID, BranchID)
-VALUES (1, N'admin', N'Admin', N'1', 1, 1, 1, 1, 1);
+INSERT INTO Users (Users_ID, User_Login_Name, User_Full_Name, User_Pw, User_Group_No, User_Status, Language_ID, Phone_No, Email_Address, Address,
+    User_Birthdate, Hired_Date, img_Path, EndShift, CompID, BranchID)
+VALUES (1, N'admin', N'Admin', N'1', 1, 1, 1, N'', N'', N'', GETDATE(), GETDATE(), N'', 0, 1, 1);
 INSERT INTO UserPremissions (User_ID, CompID, BranchID, AllowOpenCash, AllowStaffOperation, AllowSampleOperation, AllowReturnProductOperation,
     AllowWastedOperation, AllowDiscounOperation, AllowPrintInvoice, AllowPremissionsEdit, AllowPremissionDelete, AllowPremissionAdd,
     AllowReceiptVouchaers, AllowAddNewItem, AllowPrintProforma, AllowChangePrice, AllowEDitPriceCustomer, AllowChangeSalePrice, ChangeTotal,
     PrintGiftVoucher, AddIssues, AddPurchases, AddReceipts, AddReturnPurchases, AddTransfer, PrintBarcode, GetBackup, OperSalesReport,
-    ChangePermitions, AllowManufacturingQty, Gifts, ReceivablesSales, ShowStoreSale, ShowProducts, AllowTaxFree, OnlyReturnProcess, MaxDiscoun_Per)
-VALUES (1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 0, N'100');
+    ChangePermitions, AllowManufacturingQty, Gifts, ReceivablesSales, ShowStoreSale, ShowProducts, AllowTaxFree, OnlyReturnProcess, MaxDiscoun_Per,
+    StaffMeals_Password, Sample_Password, ReturnProduct_Password, DeleteItemOfGrid_Password, OpenCash_Password, Wasted_Password, PrintInvoice,
+    ReceiptVouchaers, PWAddNewItem, PrintProforma, ChangePrice, PasswordChangeSalePrice, ExitFromSalesScreen, PasswordDeleteItems, PwdChangeQty,
+    PWDBtnSplit, NoRePrintInvoices, Gifts_Valus)
+VALUES (1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 0, N'100',
+    N'', N'', N'', N'', N'', N'', N'', N'', N'', N'', N'', N'', N'', N'', N'', N'', N'0', 0);
 INSERT INTO Customers (Cust_ID, Cust_Name, Cust_Grp_No, Cust_Status_No, CompID, BranchID, Register_Date) VALUES (1, N'Cash customer', 1, 1, 1, 1, GETDATE());
 INSERT INTO CustomersGroups (Cust_Group_ID, Cust_Group_Name, Cust_Group_NameEng, Cust_Group_Status, Cust_Group_Discount, CompID, BranchID) VALUES (1, N'عام', N'General', 1, 0, 1, 1);
 INSERT INTO CustomersGroups_Status (CustGrp_Status_ID, CustGrp_Status_Desc, CompID, BranchID) VALUES (1, N'Active', 1, 1), (2, N'Inactive', 1, 1);
