@@ -224,6 +224,8 @@ Partial Class frm_User
         'TabControl1
         '
         resources.ApplyResources(Me.TabControl1, "TabControl1")
+        ' The tab pages name an image key; Mono looks the key up in the tab control's image list, so it needs one.
+        Me.TabControl1.ImageList = New System.Windows.Forms.ImageList()
         Me.TabControl1.Controls.Add(Me.TabP_UserInfo)
         Me.TabControl1.Controls.Add(Me.TabP_UserPermission)
         Me.TabControl1.Name = "TabControl1"
