@@ -43,4 +43,29 @@ Public Class QuaneTecSettingsUserTests
         Assert.Equal(1, CInt(login.Rows(0)("User_Status")))
         Assert.Equal(0, User.GetUserInformations_ByIDAndPassword(id, "4711", 1, 1).Tables(0).Rows.Count)
     End Sub
+
+    ' The points' value, typed on the settings screen's points tab and saved with its own button,
+    ' is what the settings read back for the point.
+    <Fact>
+    Public Sub PointValueSavedOnTheSettingsScreenIsReadBack()
+        OnSettings(Sub(settings)
+                       settings.integrationTab.SelectedTab = settings.TabP_TabActivePoints
+                       settings.txtPointValue.Text = "0.25"
+                       WhenOpen(Of frm_Msg)(Sub(m) m.Close())
+                       settings.btn_SavePoint.PerformClick()
+                   End Sub)
+        Assert.Equal("0.25", CType(POSDataAccess.ProgramSettingsDataAcces.GetAllSettings(1, 1, 1), String())(139))
+    End Sub
+
+    ' The settings screen as the main window opens it, with the files that Load reads beside CS.txt.
+    Private Sub OnSettings(act As Action(Of frm_ProgramSettings))
+        File.WriteAllText(Path.Combine(db.Folder, "Tos.txt"), "cash")
+        File.WriteAllText(Path.Combine(db.Folder, "water.txt"), "0")
+        OnSta(Sub()
+                  Using settings As New frm_ProgramSettings
+                      settings.Show()
+                      act(settings)
+                  End Using
+              End Sub)
+    End Sub
 End Class

@@ -412,7 +412,7 @@ Partial Public Class frm_ProgramSettings
             txtItemDescColor2.Text = arrSetting(93)
 
             cmbShowDailyProfitAndCost.SelectedIndex = Val(arrSetting(94))
-            cmbShowAuntiAnnesReport.SelectedIndex = Val(arrSetting(95))
+            cmbShowZalveRexReport.SelectedIndex = Val(arrSetting(95))
             cmdShoTaxButton.SelectedIndex = Val(arrSetting(97))
 
             ' The stored value is converted implicitly to Boolean. Numbers convert (0 is False,

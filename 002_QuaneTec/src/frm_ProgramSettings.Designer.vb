@@ -184,7 +184,7 @@ Partial Class frm_ProgramSettings
         Me.CB_ShowAcc = New System.Windows.Forms.CheckBox()
         Me.CB_ShowBackup = New System.Windows.Forms.CheckBox()
         Me.cb_ShowPurchases = New System.Windows.Forms.CheckBox()
-        Me.cmbShowAuntiAnnesReport = New System.Windows.Forms.ComboBox()
+        Me.cmbShowZalveRexReport = New System.Windows.Forms.ComboBox()
         Me.lbl_ShowSpecialReport = New System.Windows.Forms.Label()
         Me.cmbShowDailyProfitAndCost = New System.Windows.Forms.ComboBox()
         Me.lbl_ShowCost = New System.Windows.Forms.Label()
