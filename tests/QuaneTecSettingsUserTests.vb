@@ -57,6 +57,19 @@ Public Class QuaneTecSettingsUserTests
         Assert.Equal("0.25", CType(POSDataAccess.ProgramSettingsDataAcces.GetAllSettings(1, 1, 1), String())(139))
     End Sub
 
+    ' With points active, a point value of 0 (the sale screen divides by it) is not saved.
+    <Fact>
+    Public Sub ActivePointsAreNotSavedWithAZeroPointValue()
+        OnSettings(Sub(settings)
+                       settings.integrationTab.SelectedTab = settings.TabP_TabActivePoints
+                       settings.CB_ActiveSalesPoints.Checked = True
+                       settings.txtPointValue.Text = "0"
+                       WhenOpen(Of frm_Msg)(Sub(m) m.Close())
+                       settings.btn_SavePoint.PerformClick()
+                   End Sub)
+        Assert.False(CBool(CType(POSDataAccess.ProgramSettingsDataAcces.GetAllSettings(1, 1, 1), String())(137)))
+    End Sub
+
     ' The settings screen as the main window opens it, with the files that Load reads beside CS.txt.
     Private Sub OnSettings(act As Action(Of frm_ProgramSettings))
         File.WriteAllText(Path.Combine(db.Folder, "Tos.txt"), "cash")

@@ -155,7 +155,7 @@ Partial Public Class frm_ProgramSettings
     End Sub
 
     ''' <summary>Shows the receipt printer stored for the chosen price type (as fillDataSettings does).</summary>
-    Private Sub cmdTypeOfPriceRP_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles cmdTypeOfPriceRP.SelectionChangeCommitted
+    Private Sub cmdTypeOfPriceRP_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles cmdTypeOfPriceRP.SelectionChangeCommitted, cmdTypeOfPriceRP.SelectedIndexChanged
         Dim first As Integer = If(cmdTypeOfPriceRP.SelectedIndex = 1, 3, 0)
         cmdActivityRP.SelectedIndex = If(Val(arrSetting(first)) = 1, 0, 1)
         cmdPrinterNameRP.SelectedItem = arrSetting(first + 1).ToString
