@@ -31,7 +31,7 @@ Public Class QuaneTecSettingsUserTests
                       id = CInt(card.txtUserID.Text)
                       card.txtUserName.Text = "cashier" & id
                       card.txtFullName.Text = "Cashier " & id
-                      card.cmbUserType.SelectedValue = 3
+                      card.cmbUserType.SelectedValue = 2
                       card.txtPassword.Text = "4711"
                       card.txtConfirmPW.Text = "4711"
                       WhenOpen(Of frm_Msg)(Sub(m) m.Close())
@@ -41,6 +41,7 @@ Public Class QuaneTecSettingsUserTests
         Dim login = User.GetUserInformations_ByIDAndPassword(id, POSDataAccess.SharedModule.Encrypt("4711"), 1, 1).Tables(0)
         Assert.Equal(1, login.Rows.Count)
         Assert.Equal(1, CInt(login.Rows(0)("User_Status")))
+        Assert.Equal(2, CInt(login.Rows(0)("User_Group_No")))
         Assert.Equal(0, User.GetUserInformations_ByIDAndPassword(id, "4711", 1, 1).Tables(0).Rows.Count)
     End Sub
 

@@ -800,6 +800,7 @@ GO
 CREATE TABLE [dbo].[Language] (
     [BranchID] int NULL DEFAULT 0,
     [CompID] int NULL DEFAULT 0,
+    [Desc] nvarchar(50) NULL,
     [ID] int NULL DEFAULT 0,
     [InterfaceLanguage] int NULL DEFAULT 0,
     [UserID] int NULL DEFAULT 0
@@ -2686,7 +2687,10 @@ INSERT INTO PaymentsTypes (Pymnt_Type_ID, ADesc, EDesc) VALUES
  (9, N'معفى من الضريبة', N'Tax Free'), (10, N'أمريكان إكسبريس', N'American Express'), (11, N'قسائم الغذاء', N'Food Stamp'),
  (12, N'ديسكفر', N'Discover Card'), (13, N'نقاط', N'Points');
 INSERT INTO OrderType (No, ADesc, EDesc) VALUES (1, N'سفري', N'Takeaway'), (2, N'طلب من السيارة', N'Drive Thru'), (3, N'توصيل', N'Delivery'), (4, N'طلب إلكتروني', N'API');
-INSERT INTO UserGroups (UserGroup_ID, UserGroup_ADesc, UserGroup_EDesc, CompID, BranchID) VALUES (1, N'مدير', N'Admin', 1, 1), (2, N'كاشير', N'Cashier', 1, 1);
+-- The user card selects the third group of the branch when it opens; 5 are the delivery drivers
+-- (the delivery report) and 6 the company's managers (signed in at every branch).
+INSERT INTO UserGroups (UserGroup_ID, UserGroup_ADesc, UserGroup_EDesc, CompID, BranchID) VALUES (1, N'مدير', N'Admin', 1, 1), (2, N'كاشير', N'Cashier', 1, 1),
+ (5, N'سائق', N'Driver', 1, 1), (6, N'مدير الشركة', N'Company manager', 1, 1);
 INSERT INTO Users (Users_ID, User_Login_Name, User_Full_Name, User_Pw, User_Group_No, User_Status, Language_ID, CompID, BranchID)
 VALUES (1, N'admin', N'Admin', N'1', 1, 1, 1, 1, 1);
 INSERT INTO UserPremissions (User_ID, CompID, BranchID, AllowOpenCash, AllowStaffOperation, AllowSampleOperation, AllowReturnProductOperation,
@@ -2702,7 +2706,9 @@ INSERT INTO Stores (Store_ID, Store_AName, Store_EName, SalesStore, PurchasesSto
 INSERT INTO Units (Unit_ID, Unit_ADesc, Unit_EDesc) VALUES (1, N'حبة', N'Piece');
 INSERT INTO Tax (Tax_ID, TaxARDesc, TAXEnDesc, Tax_Value, NORSANIAActive) VALUES (1, N'بدون ضريبة', N'No tax', 0, 1);
 INSERT INTO TaxTypes (Tax_ID, Tax_Value, Tax_Desc) VALUES (1, 0, N'No tax');
-INSERT INTO Language (ID, InterfaceLanguage, CompID, BranchID) VALUES (1, 1, 1, 1);
+-- One row per language that a user can be given on the user card (ID as InterfaceLanguage: 1 English,
+-- 2 Arabic); the interface language is read from the first.
+INSERT INTO Language (ID, [Desc], InterfaceLanguage, CompID, BranchID) VALUES (1, N'English', 1, 1, 1), (2, N'العربية', 1, 1, 1);
 INSERT INTO PriceType (Price_ID, PriceDecAr, PriceDecEn) VALUES (1, N'سعر 1', N'Price 1'), (2, N'سعر 2', N'Price 2'), (3, N'سعر 3', N'Price 3');
 INSERT INTO PurchaseType (TypeID, PurchaseDescAr, PurchaseDescEn) VALUES (1, N'نقدي', N'Cash'), (2, N'آجل', N'Credit');
 INSERT INTO TransType (Trans_ID, Trans_ADesc, Trans_EDesc) VALUES (1, N'شراء', N'Purchase'), (2, N'مرتجع شراء', N'Purchase return');
@@ -2905,7 +2911,8 @@ GO
 CREATE PROCEDURE [dbo].[SP_SelectAll_UserGroupsInformations]
 AS
 BEGIN
-    SELECT * FROM [UserGroups] ORDER BY UserGroup_ID;
+    -- Callers read the columns by position: number, Arabic name, English name.
+    SELECT UserGroup_ID, UserGroup_ADesc, UserGroup_EDesc, CompID, BranchID FROM [UserGroups] ORDER BY UserGroup_ID;
 END
 
 GO
