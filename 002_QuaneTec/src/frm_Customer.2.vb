@@ -201,8 +201,8 @@ Partial Public Class frm_Customer
         Me.Cmb_D_Customer.Enabled = False
         Me.Btn_TreeSetting.Enabled = False
         Me.txt_D_No.Text = 0
-        Me.Dp_register.Text = Date.Now
-        Me.Dp_register.Text = Date.Now
+        Me.Dp_register.Value = Date.Now
+        Me.Dp_register.Value = Date.Now
         tbPointCardAsVisaNumber.Text = CardReader
         txtCustPhone.Text = sPointCard
         If txtCustPhone.Text = "" Then
@@ -239,8 +239,7 @@ Partial Public Class frm_Customer
         Else
             txtCustName.Focus()
         End If
-        ' Selecting a node only repaints the form. TreeCustomer_AfterSelect has no Handles clause
-        ' and is not attached here.
+        ' Selecting a node also repaints the form, which puts focus back in the phone or name box.
         AddHandler Me.TreeCustomer.AfterSelect, AddressOf Me.Refresh
 
         GetDValue()
@@ -368,7 +367,7 @@ Partial Public Class frm_Customer
     End Sub
     Public Property IsActive As Boolean = False
 
-    Private Sub TreeCustomer_AfterSelect(sender As Object, e As System.Windows.Forms.TreeViewEventArgs)
+    Private Sub TreeCustomer_AfterSelect(sender As Object, e As System.Windows.Forms.TreeViewEventArgs) Handles TreeCustomer.AfterSelect
         Txt_Search.Text = ""
         ' Arriving in edit mode, the first selection only consumes EditCust and enables Delete.
         If EditCust <> "" Then
@@ -415,7 +414,7 @@ Partial Public Class frm_Customer
 
         End If
     End Sub
-    Private Sub btnNew_Click(sender As Object, e As EventArgs)
+    Private Sub btnNew_Click(sender As Object, e As EventArgs) Handles btn_StripNew.Click
         Opr = 1
         EnableControls()
         txtCustNo.Clear()
@@ -444,14 +443,14 @@ Partial Public Class frm_Customer
         End If
 
     End Sub
-    Private Sub btnUpdate_Click(sender As Object, e As EventArgs)
+    Private Sub btnUpdate_Click(sender As Object, e As EventArgs) Handles btn_StripUpdate.Click
         Opr = 2
         EnableControls()
 
         txtCustNo.Enabled = False
         btn_StripDelete.Enabled = False
     End Sub
-    Private Sub btnDelete_Click(sender As Object, e As EventArgs)
+    Private Sub btnDelete_Click(sender As Object, e As EventArgs) Handles btn_StripDelete.Click
 
         DeleteRecord()
 
@@ -467,7 +466,7 @@ Partial Public Class frm_Customer
 #End Region
     Public Property PriceTyp As Integer = 1
     Dim Result As Integer = 0
-    Private Sub btnSave_Click(sender As Object, e As EventArgs)
+    Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btn_StripSave.Click
         ' Validation returns True when the input fails, so True stops the save here.
         Dim IsValidationInfo As Boolean = Validation()
         If IsValidationInfo = True Then

@@ -57,7 +57,7 @@ Partial Public Class frm_Customer
             oFrm.ActvateMass(ActvationType)
         End If
     End Sub
-    Private Sub btnRefresh_Click(sender As Object, e As EventArgs)
+    Private Sub btnRefresh_Click(sender As Object, e As EventArgs) Handles btn_StripRefresh.Click
         ' Reset order: lock the controls, clear the number and fields, then reload the branch list
         ' and tree.
         DisableControls()
@@ -67,7 +67,7 @@ Partial Public Class frm_Customer
         Load_TreeCustomer()
     End Sub
 
-    Private Sub btnExit_Click(sender As Object, e As EventArgs)
+    Private Sub btnExit_Click(sender As Object, e As EventArgs) Handles btn_StripExit.Click
         Me.Close()
     End Sub
 

@@ -74,6 +74,7 @@ Partial Public Class frm_User
         End If
         Call New frm_Msg(ChangeMessages(If(opr = BtnState.ADDNEW, "SavedSuccessfully", "UpdateSuccessfully")), False, MsgBoxStyle.OkOnly).ShowDialog()
         opr = 0
+        ClearComponetns()
         DisableControls()
         Load_TreeUsers()
     End Sub
