@@ -2681,6 +2681,14 @@ BEGIN
     VALUES (1, @i, N'Setting ' + CAST(@i AS nvarchar(10)), N'0', NULL, 1, 1);
     SET @i = @i + 1;
 END
+-- The settings screen shows these as colours (signed ARGB: backgrounds white, texts black, selections
+-- light grey; a text box takes no transparent colour) and as counts no lower than its number boxes take.
+UPDATE SettingsProgram SET Status = N'-1' WHERE ID IN (58, 59, 60, 63, 64, 65, 68, 70, 72, 74, 76);
+UPDATE SettingsProgram SET Status = N'-16777216' WHERE ID IN (66, 67, 69, 71, 73, 75, 77, 78, 79, 80, 81, 94);
+UPDATE SettingsProgram SET Status = N'-2894893' WHERE ID IN (61, 62, 82);
+UPDATE SettingsProgram SET Status = N'1' WHERE ID IN (114, 130);
+UPDATE SettingsProgram SET Status = N'5' WHERE ID = 135;
+UPDATE SettingsProgram SET Status = N'2' WHERE ID = 141;
 INSERT INTO PaymentsTypes (Pymnt_Type_ID, ADesc, EDesc) VALUES
  (1, N'نقدي', N'Cash'), (2, N'نقدي 2', N'Cash 2'), (3, N'فيزا', N'Visa'), (4, N'ماستر', N'Master'),
  (5, N'شيك', N'Cheque'), (6, N'قسيمة هدية', N'Gift'), (7, N'آجل', N'Credit'), (8, N'متعدد', N'Multi'),
