@@ -1,0 +1,85 @@
+Imports System.IO
+Imports POSBuissnes
+Imports QuaneTec
+
+' The settings screen, the user card and the customer card, driven through their own buttons on
+' the wizard's database; the dialogs that they open are answered by a timer (Screens module).
+<Collection("WizardDatabase")>
+Public Class QuaneTecSettingsUserTests
+    Private ReadOnly db As WizardDatabase
+
+    Public Sub New(db As WizardDatabase)
+        Me.db = db
+        Directory.SetCurrentDirectory(db.Folder)
+        File.WriteAllText(Path.Combine(db.Folder, "pos.txt"), "1")
+        PrintCrystalReport.r_CompID = 1
+        PrintCrystalReport.r_BranchID = 1
+        User._CompID = 1
+        User._BranchID = 1
+    End Sub
+
+    ' A cashier made on the user card and saved there passes the login's check with the password
+    ' typed on the card (stored encrypted, as the login looks it up).
+    <Fact>
+    Public Sub CashierSavedOnTheUserCardLogsIn()
+        Dim id As Integer
+        OnSta(Sub()
+                  QuaneTec.My.MySettings.Default.UserId = 1
+                  Using card As New frm_User
+                      card.Show()
+                      card.btn_StripNew.PerformClick()
+                      id = CInt(card.txtUserID.Text)
+                      card.txtUserName.Text = "cashier" & id
+                      card.txtFullName.Text = "Cashier " & id
+                      card.cmbUserType.SelectedValue = 2
+                      card.txtPassword.Text = "4711"
+                      card.txtConfirmPW.Text = "4711"
+                      WhenOpen(Of frm_Msg)(Sub(m) m.Close())
+                      card.btn_StripSave.PerformClick()
+                  End Using
+              End Sub)
+        Dim login = User.GetUserInformations_ByIDAndPassword(id, POSDataAccess.SharedModule.Encrypt("4711"), 1, 1).Tables(0)
+        Assert.Equal(1, login.Rows.Count)
+        Assert.Equal(1, CInt(login.Rows(0)("User_Status")))
+        Assert.Equal(2, CInt(login.Rows(0)("User_Group_No")))
+        Assert.Equal(0, User.GetUserInformations_ByIDAndPassword(id, "4711", 1, 1).Tables(0).Rows.Count)
+    End Sub
+
+    ' The points' value, typed on the settings screen's points tab and saved with its own button,
+    ' is what the settings read back for the point.
+    <Fact>
+    Public Sub PointValueSavedOnTheSettingsScreenIsReadBack()
+        OnSettings(Sub(settings)
+                       settings.integrationTab.SelectedTab = settings.TabP_TabActivePoints
+                       settings.txtPointValue.Text = "0.25"
+                       WhenOpen(Of frm_Msg)(Sub(m) m.Close())
+                       settings.btn_SavePoint.PerformClick()
+                   End Sub)
+        Assert.Equal("0.25", CType(POSDataAccess.ProgramSettingsDataAcces.GetAllSettings(1, 1, 1), String())(139))
+    End Sub
+
+    ' With points active, a point value of 0 (the sale screen divides by it) is not saved.
+    <Fact>
+    Public Sub ActivePointsAreNotSavedWithAZeroPointValue()
+        OnSettings(Sub(settings)
+                       settings.integrationTab.SelectedTab = settings.TabP_TabActivePoints
+                       settings.CB_ActiveSalesPoints.Checked = True
+                       settings.txtPointValue.Text = "0"
+                       WhenOpen(Of frm_Msg)(Sub(m) m.Close())
+                       settings.btn_SavePoint.PerformClick()
+                   End Sub)
+        Assert.False(CBool(CType(POSDataAccess.ProgramSettingsDataAcces.GetAllSettings(1, 1, 1), String())(137)))
+    End Sub
+
+    ' The settings screen as the main window opens it, with the files that Load reads beside CS.txt.
+    Private Sub OnSettings(act As Action(Of frm_ProgramSettings))
+        File.WriteAllText(Path.Combine(db.Folder, "Tos.txt"), "cash")
+        File.WriteAllText(Path.Combine(db.Folder, "water.txt"), "0")
+        OnSta(Sub()
+                  Using settings As New frm_ProgramSettings
+                      settings.Show()
+                      act(settings)
+                  End Using
+              End Sub)
+    End Sub
+End Class
