@@ -240,21 +240,23 @@ CREATE TABLE [dbo].[AuthorityToUseTheProgram] (
     [StartDateCode] nvarchar(255) NULL
 );
 GO
+-- In the order of its insert: frm_BankBranch reads the bank to the fax as columns 1 to 6.
 CREATE TABLE [dbo].[BankBranches] (
-    [Bank_Branch_AName] nvarchar(255) NULL,
-    [Bank_Branch_EName] nvarchar(255) NULL,
     [Bank_Branch_ID] int NULL DEFAULT 0,
     [Bank_No] int NULL DEFAULT 0,
-    [BankAcc] nvarchar(255) NULL,
+    [Bank_Branch_AName] nvarchar(255) NULL,
+    [Bank_Branch_EName] nvarchar(255) NULL,
     [Bank_Branch_Address] nvarchar(255) NULL,
     [Bank_Branch_Tel] nvarchar(255) NULL,
-    [Bank_Branch_Fax] nvarchar(255) NULL
+    [Bank_Branch_Fax] nvarchar(255) NULL,
+    [BankAcc] nvarchar(255) NULL
 );
 GO
+-- In the order of its insert: the bank screens read Bank_ID, Bank_AName, Bank_EName as columns 0 to 2.
 CREATE TABLE [dbo].[Banks] (
+    [Bank_ID] int NULL DEFAULT 0,
     [Bank_AName] nvarchar(255) NULL,
-    [Bank_EName] nvarchar(255) NULL,
-    [Bank_ID] int NULL DEFAULT 0
+    [Bank_EName] nvarchar(255) NULL
 );
 GO
 CREATE TABLE [dbo].[BeginCash] (
@@ -387,7 +389,7 @@ CREATE TABLE [dbo].[Combo_Items] (
     [RowIndex] int NULL DEFAULT 0
 );
 GO
--- In the order of CompanyData's insert: the screens read Comp_UnderTax as column 10.
+-- In the order of CompanyData's insert, Comp_Logos at 17: the screens read Comp_UnderTax as column 10, frm_Company skips 17 and reads the maintenance date and notes as 18 to 20.
 CREATE TABLE [dbo].[Company_Informations] (
     [Comp_ID] int NULL DEFAULT 0,
     [Comp_AName] nvarchar(255) NULL,
@@ -406,27 +408,29 @@ CREATE TABLE [dbo].[Company_Informations] (
     [Report_Header] nvarchar(255) NULL,
     [Report_Footer] nvarchar(255) NULL,
     [Service_Percent] float NULL DEFAULT 0,
+    [Comp_Logos] varbinary(max) NULL,
     [ExpirationMaintenanceDate] datetime NULL,
     [CompanyNote] nvarchar(255) NULL,
     [BranchNote] nvarchar(255) NULL,
     [IncomeSourceSequence] nvarchar(255) NULL,
-    [Comp_Logos] varbinary(max) NULL,
     [CompID] int NULL DEFAULT 1,
-    [BranchID] int NULL DEFAULT 1
+    [BranchID] int NULL DEFAULT 1,
+    [SecretKey] nvarchar(255) NULL
 );
 GO
+-- In the order of CompanyAccData's insert: Frm_CompanyAcc reads the names as columns 1 and 2.
 CREATE TABLE [dbo].[CompanyAcc] (
-    [Address] nvarchar(255) NULL,
-    [BranchID] int NULL DEFAULT 0,
     [CompanyID] int NULL DEFAULT 0,
     [CompanyNameAr] nvarchar(255) NULL,
     [CompanyNameEn] nvarchar(255) NULL,
-    [CompID] int NULL DEFAULT 0,
-    [Note] nvarchar(255) NULL,
     [PerCompany] float NULL DEFAULT 0,
     [PerMyCompany] float NULL DEFAULT 0,
     [Phone] nvarchar(255) NULL,
-    [POX] nvarchar(255) NULL
+    [Address] nvarchar(255) NULL,
+    [POX] nvarchar(255) NULL,
+    [Note] nvarchar(255) NULL,
+    [CompID] int NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 0
 );
 GO
 CREATE TABLE [dbo].[Country] (
@@ -510,43 +514,44 @@ CREATE TABLE [dbo].[CustomerInfo] (
     [ClientVersion] nvarchar(50) NULL
 );
 GO
+-- In the order of its insert: the customer screens read Cust_ID and Cust_Name as columns 0 and 3 of SELECT *.
 CREATE TABLE [dbo].[Customers] (
-    [ApiVendor_id] int NULL DEFAULT 0,
-    [BranchID] int NULL DEFAULT 0,
-    [BranchIDCallCenter] int NULL DEFAULT 0,
-    [CityID] int NULL DEFAULT 0,
-    [Client_Identifier_ID] int NULL DEFAULT 0,
-    [CompID] int NULL DEFAULT 0,
-    [Contact_Email] nvarchar(255) NULL,
-    [Contact_Mobile] nvarchar(255) NULL,
-    [Contact_Person] nvarchar(255) NULL,
-    [Contact_SSN] nvarchar(255) NULL,
-    [country_ID] int NULL DEFAULT 0,
+    [Cust_ID] int NULL DEFAULT 0,
+    [Cust_Grp_No] int NULL DEFAULT 0,
+    [Cust_SSN] nvarchar(255) NULL,
+    [Cust_Name] nvarchar(255) NULL,
+    [Cust_Phone] nvarchar(255) NULL,
+    [Cust_Fax] nvarchar(255) NULL,
     [Cust_Address] nvarchar(255) NULL,
     [Cust_Email] nvarchar(255) NULL,
-    [Cust_Fax] nvarchar(255) NULL,
-    [Cust_Grp_No] int NULL DEFAULT 0,
-    [Cust_ID] int NULL DEFAULT 0,
-    [Cust_Max] nvarchar(255) NULL,
-    [Cust_Name] nvarchar(255) NULL,
-    [Cust_Pay_Type] int NULL DEFAULT 0,
-    [Cust_Phone] nvarchar(255) NULL,
-    [Cust_SSN] nvarchar(255) NULL,
-    [Cust_Status_No] int NULL DEFAULT 0,
-    [CVV2] nvarchar(255) NULL,
-    [Discount] float NULL DEFAULT 0,
-    [EndDate] datetime NULL,
-    [ExpirationCard] nvarchar(255) NULL,
-    [NeedStamp] nvarchar(255) NULL,
     [Notes] nvarchar(255) NULL,
-    [Phone2] nvarchar(255) NULL,
-    [PointsCard] nvarchar(255) NULL,
-    [PriceType] int NULL DEFAULT 0,
-    [RegionID] int NULL DEFAULT 0,
-    [Register_Date] datetime NULL,
-    [StartDate] datetime NULL,
+    [Contact_Person] nvarchar(255) NULL,
+    [Contact_SSN] nvarchar(255) NULL,
+    [Contact_Mobile] nvarchar(255) NULL,
+    [Contact_Email] nvarchar(255) NULL,
+    [Cust_Max] nvarchar(255) NULL,
+    [Cust_Status_No] int NULL DEFAULT 0,
+    [Discount] float NULL DEFAULT 0,
+    [Cust_Pay_Type] int NULL DEFAULT 0,
+    [NeedStamp] nvarchar(255) NULL,
     [TaxType] int NULL DEFAULT 0,
+    [PriceType] int NULL DEFAULT 0,
+    [Client_Identifier_ID] int NULL DEFAULT 0,
+    [Register_Date] datetime NULL,
+    [PointsCard] nvarchar(255) NULL,
+    [StartDate] datetime NULL,
+    [EndDate] datetime NULL,
+    [Phone2] nvarchar(255) NULL,
+    [CityID] int NULL DEFAULT 0,
+    [RegionID] int NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 0,
+    [ExpirationCard] nvarchar(255) NULL,
+    [CVV2] nvarchar(255) NULL,
+    [country_ID] int NULL DEFAULT 0,
     [ZIP_ID] int NULL DEFAULT 0,
+    [ApiVendor_id] int NULL DEFAULT 0,
+    [BranchIDCallCenter] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
     [Password] nvarchar(255) NULL,
     [CustLang] int NULL DEFAULT 0
 );
@@ -572,13 +577,20 @@ CREATE TABLE [dbo].[CustomerService] (
     [MaitanceEndDate] datetime NULL
 );
 GO
+-- In the order of its insert in 006: the group screens read the name, status, discount and English name as columns 1 to 4.
 CREATE TABLE [dbo].[CustomersGroups] (
-    [ApiVendor_id] int NULL DEFAULT 0,
+    [Cust_Group_ID] int NULL DEFAULT 0,
+    [Cust_Group_Name] nvarchar(255) NULL,
+    [Cust_Group_Status] int NULL DEFAULT 0,
+    [Cust_Group_Discount] float NULL DEFAULT 0,
+    [Cust_Group_NameEng] nvarchar(255) NULL,
+    [IsSyriaCust] bit NULL DEFAULT 0,
     [BranchID] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [ApiVendor_id] int NULL DEFAULT 0,
     [BranchIDCallCenter] nvarchar(255) NULL,
     [CityID] int NULL DEFAULT 0,
     [Client_Identifier_ID] int NULL DEFAULT 0,
-    [CompID] int NULL DEFAULT 0,
     [Contact_Email] nvarchar(255) NULL,
     [Contact_Mobile] nvarchar(255) NULL,
     [Contact_Person] nvarchar(255) NULL,
@@ -587,11 +599,6 @@ CREATE TABLE [dbo].[CustomersGroups] (
     [Cust_Address] nvarchar(255) NULL,
     [Cust_Email] nvarchar(255) NULL,
     [Cust_Fax] nvarchar(255) NULL,
-    [Cust_Group_Discount] float NULL DEFAULT 0,
-    [Cust_Group_ID] int NULL DEFAULT 0,
-    [Cust_Group_Name] nvarchar(255) NULL,
-    [Cust_Group_NameEng] nvarchar(255) NULL,
-    [Cust_Group_Status] int NULL DEFAULT 0,
     [Cust_Grp_No] int NULL DEFAULT 0,
     [Cust_ID] int NULL DEFAULT 0,
     [Cust_Max] nvarchar(255) NULL,
@@ -604,7 +611,6 @@ CREATE TABLE [dbo].[CustomersGroups] (
     [Discount] float NULL DEFAULT 0,
     [EndDate] datetime NULL,
     [ExpirationCard] nvarchar(255) NULL,
-    [IsSyriaCust] bit NULL DEFAULT 0,
     [NeedStamp] nvarchar(255) NULL,
     [Notes] nvarchar(255) NULL,
     [Phone2] nvarchar(255) NULL,
@@ -624,19 +630,23 @@ CREATE TABLE [dbo].[CustomersGroups_Status] (
     [CustGrp_Status_ID] int NULL DEFAULT 0
 );
 GO
+-- frm_CustomerTree_Settinges reads Up_Tolevel, Level1 to Level5, All_level, G_St and P_St as columns 5 to 13 (in its update's order).
 CREATE TABLE [dbo].[CustTree_Settinge] (
-    [All_level] float NULL DEFAULT 0,
-    [BranchID] int NULL DEFAULT 0,
-    [CompID] int NULL DEFAULT 0,
     [Cust_ID] int NULL DEFAULT 0,
-    [G_St] int NULL DEFAULT 0,
+    [Level] int NULL DEFAULT 0,
+    [Main_ID] int NULL DEFAULT 0,
+    [NodeID] nvarchar(255) NULL,
+    [CompID] int NULL DEFAULT 0,
+    [Up_Tolevel] int NULL DEFAULT 0,
     [Level1] float NULL DEFAULT 0,
     [Level2] float NULL DEFAULT 0,
     [Level3] float NULL DEFAULT 0,
     [Level4] float NULL DEFAULT 0,
     [Level5] float NULL DEFAULT 0,
+    [All_level] float NULL DEFAULT 0,
+    [G_St] int NULL DEFAULT 0,
     [P_St] int NULL DEFAULT 0,
-    [Up_Tolevel] int NULL DEFAULT 0
+    [BranchID] int NULL DEFAULT 0
 );
 GO
 CREATE TABLE [dbo].[D_Table] (
@@ -1206,29 +1216,30 @@ CREATE TABLE [dbo].[PointCard] (
     [TotalOfPoint] decimal(18,3) NULL DEFAULT 0
 );
 GO
+-- In the order of PointOfSalesData's insert: frm_points reads the names to the secret key as columns 1 to 10.
 CREATE TABLE [dbo].[Points_Informations] (
-    [AnyDesk_Address] nvarchar(255) NULL,
-    [branch_id] nvarchar(255) NULL,
-    [BranchID] int NULL DEFAULT 1,
-    [BranchNo] int NULL DEFAULT 0,
-    [CallCenter] nvarchar(255) NULL,
-    [ClientId] nvarchar(255) NULL,
-    [Company_ID] int NULL DEFAULT 1,
-    [CompID] int NULL DEFAULT 0,
-    [ComputerName] nvarchar(255) NULL,
-    [DataBaseName] nvarchar(255) NULL,
-    [InstanceName] nvarchar(255) NULL,
-    [LastBackUp] nvarchar(255) NULL,
-    [LastInv] date NULL,
-    [Other_Address] nvarchar(255) NULL,
-    [Outlet_ID] nvarchar(255) NULL,
-    [Password] nvarchar(255) NULL,
+    [Point_ID] nvarchar(255) NULL,
     [Point_AName] nvarchar(255) NULL,
     [Point_EName] nvarchar(255) NULL,
-    [Point_ID] nvarchar(255) NULL,
-    [SearchItems] nvarchar(255) NULL,
+    [BranchNo] int NULL DEFAULT 0,
+    [ComputerName] nvarchar(255) NULL,
+    [InstanceName] nvarchar(255) NULL,
+    [DataBaseName] nvarchar(255) NULL,
+    [Password] nvarchar(255) NULL,
+    [AnyDesk_Address] nvarchar(255) NULL,
+    [ClientId] nvarchar(255) NULL,
     [SecretKey] nvarchar(255) NULL,
-    [TeamViewer_Address] nvarchar(255) NULL
+    [CompID] int NULL DEFAULT 0,
+    [TeamViewer_Address] nvarchar(255) NULL,
+    [Other_Address] nvarchar(255) NULL,
+    [branch_id] nvarchar(255) NULL,
+    [BranchID] int NULL DEFAULT 1,
+    [CallCenter] nvarchar(255) NULL,
+    [Company_ID] int NULL DEFAULT 1,
+    [LastBackUp] nvarchar(255) NULL,
+    [LastInv] date NULL,
+    [Outlet_ID] nvarchar(255) NULL,
+    [SearchItems] nvarchar(255) NULL
 );
 GO
 CREATE TABLE [dbo].[PreMasterInvoice] (
@@ -1270,21 +1281,20 @@ CREATE TABLE [dbo].[PrinterInformation] (
     [PrinterName] nvarchar(255) NULL
 );
 GO
+-- In the order of ProductData's insert: the product trees read P_ADesc and P_EDesc as columns 3 and 21 of SELECT *.
 CREATE TABLE [dbo].[Products] (
     [P_ID] nvarchar(50) NULL,
-    [P_SubCat_No] int NULL DEFAULT 0,
     [P_Barcode] nvarchar(50) NULL,
     [p_SrlNo] nvarchar(255) NULL,
     [P_ADesc] nvarchar(255) NULL,
     [P_Unit_No] int NULL DEFAULT 0,
-    [P_Cat_No] int NULL DEFAULT 0,
     [P_Store_No] int NULL DEFAULT 0,
+    [P_Cat_No] int NULL DEFAULT 0,
+    [P_SubCat_No] int NULL DEFAULT 0,
     [P_Tax] float NULL DEFAULT 0,
     [P_Price1] float NULL DEFAULT 0,
     [P_Price2] float NULL DEFAULT 0,
     [P_Price3] float NULL DEFAULT 0,
-    [P_Services] float NULL DEFAULT 0,
-    [P_Discount] float NULL DEFAULT 0,
     [P_Current_Qnty] int NULL DEFAULT 0,
     [P_Min_Qnty] int NULL DEFAULT 0,
     [P_Max_Qnty] int NULL DEFAULT 0,
@@ -1292,7 +1302,8 @@ CREATE TABLE [dbo].[Products] (
     [P_Start_Qty] float NULL DEFAULT 0,
     [P_Cost] float NULL DEFAULT 0,
     [P_Points] int NULL DEFAULT 0,
-    [P_Image] varbinary(max) NULL,
+    [P_Services] float NULL DEFAULT 0,
+    [P_Discount] float NULL DEFAULT 0,
     [P_EDesc] nvarchar(255) NULL,
     [P_IsActive] bit NULL DEFAULT 0,
     [P_IsVisible] bit NULL DEFAULT 0,
@@ -1308,13 +1319,14 @@ CREATE TABLE [dbo].[Products] (
     [SupplierNo] int NULL DEFAULT 0,
     [ValidPeriod] nvarchar(50) NULL,
     [QtyLessThanZero] bit NULL DEFAULT 0,
-    [ManufacturingQty] float NULL DEFAULT 0,
     [Deducted_expense] bit NULL DEFAULT 0,
     [DateValidPeriod] datetime NULL,
     [EBT] bit NULL DEFAULT 0,
     [RequestID] bit NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
     [BranchID] int NULL DEFAULT 0,
-    [CompID] int NULL DEFAULT 0
+    [P_Image] varbinary(max) NULL,
+    [ManufacturingQty] float NULL DEFAULT 0
 );
 GO
 CREATE TABLE [dbo].[PurchaseSlaveTable] (
@@ -1380,12 +1392,13 @@ CREATE TABLE [dbo].[RentalCustomer] (
     [P_value] float NULL DEFAULT 0
 );
 GO
+-- In the order of SalesCardData's insert: frm_SalesCard reads the name, account and rate as columns 1 to 3.
 CREATE TABLE [dbo].[SalesCards] (
-    [Barcod_Altrat] nvarchar(255) NULL,
-    [CardAccount] nvarchar(255) NULL,
     [CardId] nvarchar(255) NULL,
     [CardName] nvarchar(255) NULL,
-    [CardRate] nvarchar(255) NULL
+    [CardAccount] nvarchar(255) NULL,
+    [CardRate] nvarchar(255) NULL,
+    [Barcod_Altrat] nvarchar(255) NULL
 );
 GO
 CREATE TABLE [dbo].[ScaleSettings] (
@@ -1407,18 +1420,19 @@ CREATE TABLE [dbo].[ScreenPoints] (
     [Screen_id] int NULL DEFAULT 0
 );
 GO
+-- frm_ScreensSettings fills its grid from columns 0 to 9 by ordinal (ScreenForm 4, ScreenActive 5, Position5 9).
 CREATE TABLE [dbo].[Screens] (
-    [DisplayOrderNo] int NULL DEFAULT 0,
+    [ScreenNo] int NULL DEFAULT 0,
+    [ScreenDesc] nvarchar(255) NULL,
+    [ScreenX] nvarchar(255) NULL,
+    [ScreenY] nvarchar(255) NULL,
+    [ScreenForm] nvarchar(255) NULL,
+    [ScreenActive] bit NULL DEFAULT 0,
     [MoveNext] nvarchar(255) NULL,
     [MovePrev] nvarchar(255) NULL,
-    [Point] int NULL DEFAULT 0,
+    [DisplayOrderNo] int NULL DEFAULT 0,
     [Position5] nvarchar(255) NULL,
-    [ScreenActive] bit NULL DEFAULT 0,
-    [ScreenDesc] nvarchar(255) NULL,
-    [ScreenForm] nvarchar(255) NULL,
-    [ScreenNo] int NULL DEFAULT 0,
-    [ScreenX] nvarchar(255) NULL,
-    [ScreenY] nvarchar(255) NULL
+    [Point] int NULL DEFAULT 0
 );
 GO
 CREATE TABLE [dbo].[ScreensTransactions] (
@@ -1794,65 +1808,68 @@ CREATE TABLE [dbo].[SlavInvPre] (
     [Unit_Price] decimal(18,3) NULL DEFAULT 0
 );
 GO
+-- In the order of its insert: frm_Store reads the names to the cost account as columns 1 to 9 and the branch as 10.
 CREATE TABLE [dbo].[Stores] (
-    [BranchID] int NULL DEFAULT 0,
-    [BranchNo] int NULL DEFAULT 0,
-    [CompID] int NULL DEFAULT 0,
-    [CostAccount] nvarchar(450) NULL,
-    [PurchasesStore] int NULL DEFAULT 0,
-    [SalesStore] int NULL DEFAULT 0,
-    [Store_Address] nvarchar(255) NULL,
+    [Store_ID] int NULL DEFAULT 0,
     [Store_AName] nvarchar(255) NULL,
     [Store_EName] nvarchar(255) NULL,
-    [Store_ID] int NULL DEFAULT 0,
-    [Store_Notes] nvarchar(255) NULL,
+    [Store_Address] nvarchar(255) NULL,
     [Store_Phone1] nvarchar(255) NULL,
-    [Store_Phone2] nvarchar(255) NULL
+    [Store_Phone2] nvarchar(255) NULL,
+    [Store_Notes] nvarchar(255) NULL,
+    [SalesStore] int NULL DEFAULT 0,
+    [PurchasesStore] int NULL DEFAULT 0,
+    [CostAccount] nvarchar(450) NULL,
+    [BranchNo] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 0
 );
 GO
+-- In the order of SubCategoryData's insert: the product trees read Sub_Cat_ID, Sub_Cat_ADesc, Sub_Cat_EDesc as columns 0 to 2.
 CREATE TABLE [dbo].[SubCategories] (
-    [BranchID] int NULL DEFAULT 0,
-    [Cat_EDesc] nvarchar(255) NULL,
-    [Cat_No] int NULL DEFAULT 0,
-    [CompID] int NULL DEFAULT 0,
-    [FromTime] datetime NULL,
-    [IsCombo] bit NULL DEFAULT 0,
-    [IsVisible] bit NULL DEFAULT 0,
-    [IsVisibleInPurchases] bit NULL DEFAULT 0,
-    [MainCategory_ID] int NULL DEFAULT 0,
-    [NumberOfPrint] nvarchar(255) NULL,
-    [ScreenNo] int NULL DEFAULT 0,
-    [Secondary_Printer] nvarchar(255) NULL,
-    [ShowOrderType] bit NULL DEFAULT 0,
+    [Sub_Cat_ID] int NULL DEFAULT 0,
     [Sub_Cat_ADesc] nvarchar(255) NULL,
     [Sub_Cat_EDesc] nvarchar(255) NULL,
-    [Sub_Cat_ID] int NULL DEFAULT 0,
+    [Cat_No] int NULL DEFAULT 0,
     [Sub_Cat_Image] nvarchar(255) NULL,
     [Sub_Cat_Printer] nvarchar(255) NULL,
-    [ToTime] datetime NULL
+    [Secondary_Printer] nvarchar(255) NULL,
+    [IsCombo] bit NULL DEFAULT 0,
+    [MainCategory_ID] int NULL DEFAULT 0,
+    [IsVisible] bit NULL DEFAULT 0,
+    [IsVisibleInPurchases] bit NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 0,
+    [FromTime] datetime NULL,
+    [ToTime] datetime NULL,
+    [Cat_EDesc] nvarchar(255) NULL,
+    [NumberOfPrint] nvarchar(255) NULL,
+    [ScreenNo] int NULL DEFAULT 0,
+    [ShowOrderType] bit NULL DEFAULT 0
 );
 GO
+-- In the order of its insert: frm_PurchasesSupplier reads the name to the contact's e-mail as columns 1 to 11.
 CREATE TABLE [dbo].[Suppliers] (
-    [Acc] nvarchar(50) NULL,
-    [BranchID] int NULL DEFAULT 0,
-    [CompID] int NULL DEFAULT 0,
-    [Contact_Email] nvarchar(50) NULL,
-    [Contact_Mobile] nvarchar(50) NULL,
-    [Contact_Name] nvarchar(100) NULL,
-    [Contact_SSN] nvarchar(50) NULL,
-    [DebtCount] int NULL DEFAULT 0,
-    [DebtRoof] int NULL DEFAULT 0,
-    [Notes] nvarchar(250) NULL,
-    [ShowUnbiddenValue] bit NULL DEFAULT 0,
-    [Sup_Address] nvarchar(250) NULL,
-    [Sup_Email] nvarchar(50) NULL,
-    [Sup_Fax] nvarchar(50) NULL,
     [Sup_ID] int NULL DEFAULT 0,
     [Sup_Name] nvarchar(255) NULL,
+    [Sup_Address] nvarchar(250) NULL,
     [Sup_Phone1] nvarchar(50) NULL,
     [Sup_Phone2] nvarchar(50) NULL,
+    [Sup_Fax] nvarchar(50) NULL,
+    [Sup_Email] nvarchar(50) NULL,
+    [Notes] nvarchar(250) NULL,
+    [Contact_Name] nvarchar(100) NULL,
+    [Contact_SSN] nvarchar(50) NULL,
+    [Contact_Mobile] nvarchar(50) NULL,
+    [Contact_Email] nvarchar(50) NULL,
+    [Sup_UnderTax] bit NULL DEFAULT 0,
     [Sup_TaxNumber] nvarchar(50) NULL,
-    [Sup_UnderTax] bit NULL DEFAULT 0
+    [DebtRoof] int NULL DEFAULT 0,
+    [DebtCount] int NULL DEFAULT 0,
+    [ShowUnbiddenValue] bit NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 0,
+    [Acc] nvarchar(50) NULL
 );
 GO
 CREATE TABLE [dbo].[SuppliersItems] (
@@ -1881,12 +1898,13 @@ CREATE TABLE [dbo].[TableReservation] (
     [R_TableNumber] nvarchar(50) NULL
 );
 GO
+-- In the order of its insert: frm_TaxInfo reads the names, value and active flag as columns 1 to 4.
 CREATE TABLE [dbo].[Tax] (
-    [NORSANIAActive] bit NULL DEFAULT 0,
     [Tax_ID] int NULL DEFAULT 0,
-    [Tax_Value] float NULL DEFAULT 0,
     [TaxARDesc] nvarchar(255) NULL,
-    [TAXEnDesc] nvarchar(255) NULL
+    [TAXEnDesc] nvarchar(255) NULL,
+    [Tax_Value] float NULL DEFAULT 0,
+    [NORSANIAActive] bit NULL DEFAULT 0
 );
 GO
 CREATE TABLE [dbo].[TaxTypes] (
@@ -1906,11 +1924,12 @@ CREATE TABLE [dbo].[Tbl_Allert] (
     [StartTime] datetime NULL
 );
 GO
+-- In the order of its insert: the city and region screens read ID, ArName, EnName as columns 0 to 2.
 CREATE TABLE [dbo].[Tbl_Cities] (
-    [CompID] int NULL DEFAULT 0,
-    [EnName] nvarchar(255) NULL,
     [ID] int NULL DEFAULT 0,
     [ArName] nvarchar(255) NULL,
+    [EnName] nvarchar(255) NULL,
+    [CompID] int NULL DEFAULT 0,
     [BranchID] int NULL DEFAULT 0
 );
 GO
@@ -1941,26 +1960,27 @@ CREATE TABLE [dbo].[Tbl_PurchaseTrans] (
     [VtP] int NULL DEFAULT 0
 );
 GO
+-- In the order of RegionData's insert: Frm_Region reads LanguageID as column 14.
 CREATE TABLE [dbo].[Tbl_Region] (
-    [ArName] nvarchar(255) NULL,
-    [BranchID] int NULL DEFAULT 0,
-    [CalcDeliveryCost] bit NULL DEFAULT 0,
-    [CalcDeliveryValue] bit NULL DEFAULT 0,
+    [ID] int NULL DEFAULT 0,
     [CityID] int NULL DEFAULT 0,
-    [CompanyPhone] nvarchar(255) NULL,
-    [CompID] int NULL DEFAULT 0,
-    [DeliveryCompany] nvarchar(255) NULL,
+    [ArName] nvarchar(255) NULL,
+    [EnName] nvarchar(255) NULL,
+    [DeliveryValue] nvarchar(255) NULL,
     [DeliveryCost] nvarchar(255) NULL,
     [DeliveryTax] int NULL DEFAULT 0,
-    [DeliveryValue] nvarchar(255) NULL,
+    [DeliveryCompany] nvarchar(255) NULL,
+    [CompanyPhone] nvarchar(255) NULL,
     [DriverID] int NULL DEFAULT 0,
-    [EnName] nvarchar(255) NULL,
-    [ID] int NULL DEFAULT 0,
-    [IsActive] bit NULL DEFAULT 0,
-    [LanguageID] int NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 0,
+    [CalcDeliveryValue] bit NULL DEFAULT 0,
+    [CalcDeliveryCost] bit NULL DEFAULT 0,
     [PrintCount] nvarchar(255) NULL,
+    [LanguageID] int NULL DEFAULT 0,
     [PrinterName] nvarchar(255) NULL,
-    [RepType] int NULL DEFAULT 0
+    [IsActive] bit NULL DEFAULT 0,
+    [RepType] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0
 );
 GO
 CREATE TABLE [dbo].[Tbl_SlavePremium] (
@@ -2154,12 +2174,13 @@ CREATE TABLE [dbo].[Units] (
     [Unit_ID] int NULL DEFAULT 0
 );
 GO
+-- In the order of its insert: frm_UserGroups reads the names as columns 1 and 2.
 CREATE TABLE [dbo].[UserGroups] (
-    [BranchID] int NULL DEFAULT 0,
-    [CompID] int NULL DEFAULT 0,
+    [UserGroup_ID] int NULL DEFAULT 0,
     [UserGroup_ADesc] nvarchar(255) NULL,
     [UserGroup_EDesc] nvarchar(255) NULL,
-    [UserGroup_ID] int NULL DEFAULT 0
+    [CompID] int NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 0
 );
 GO
 CREATE TABLE [dbo].[UserInOut] (
@@ -2333,12 +2354,13 @@ CREATE TABLE [dbo].[Check_Details] (
     [Notes] nvarchar(255) NULL
 );
 GO
+-- frm_ContractGroup reads the name, status, discount and English name as columns 1 to 4.
 CREATE TABLE [dbo].[ContractGroups] (
     [Cust_Group_ID] int NULL DEFAULT 0,
     [Cust_Group_Name] nvarchar(255) NULL,
-    [Cust_Group_NameEng] nvarchar(255) NULL,
     [Cust_Group_Status] int NULL DEFAULT 0,
-    [Cust_Group_Discount] float NULL DEFAULT 0
+    [Cust_Group_Discount] float NULL DEFAULT 0,
+    [Cust_Group_NameEng] nvarchar(255) NULL
 );
 GO
 CREATE TABLE [dbo].[Currency] (
@@ -2378,14 +2400,15 @@ CREATE TABLE [dbo].[IncomingVoucher_Detail] (
     [Product_Expire_Date] datetime NULL
 );
 GO
+-- In SP_SetLastValues' parameter order: frm_Products reads the main and sub category, tax and unit as columns 1 to 4.
 CREATE TABLE [dbo].[LastValues] (
-    [CompID] int NULL DEFAULT 0,
-    [BranchID] int NULL DEFAULT 0,
     [StoreNo] int NULL DEFAULT 0,
     [MainCatNo] int NULL DEFAULT 0,
     [SubCatNo] int NULL DEFAULT 0,
     [TaxVal] float NULL DEFAULT 0,
-    [UnitNo] int NULL DEFAULT 0
+    [UnitNo] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 0
 );
 GO
 CREATE TABLE [dbo].[TBlWait] (
@@ -5490,12 +5513,6 @@ GO
 ALTER TABLE [dbo].[Customers_Tree] ADD [Main_ID] int NULL DEFAULT 0;
 GO
 ALTER TABLE [dbo].[Customers_Tree] ADD [Tree_ID] int NULL DEFAULT 0;
-GO
-ALTER TABLE [dbo].[CustTree_Settinge] ADD [Level] int NULL DEFAULT 0;
-GO
-ALTER TABLE [dbo].[CustTree_Settinge] ADD [Main_ID] int NULL DEFAULT 0;
-GO
-ALTER TABLE [dbo].[CustTree_Settinge] ADD [NodeID] nvarchar(255) NULL;
 GO
 CREATE TABLE [dbo].[ProdactAnti] (
     [P_Barcode] nvarchar(50) NULL,
