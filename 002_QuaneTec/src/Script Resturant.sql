@@ -623,11 +623,12 @@ CREATE TABLE [dbo].[CustomersGroups] (
     [ZIP_ID] int NULL DEFAULT 0
 );
 GO
+-- In the order of its insert: FillCustomerGroupStatusCombos takes the key from column 0 and the text from 1.
 CREATE TABLE [dbo].[CustomersGroups_Status] (
-    [BranchID] int NULL DEFAULT 0,
-    [CompID] int NULL DEFAULT 0,
+    [CustGrp_Status_ID] int NULL DEFAULT 0,
     [CustGrp_Status_Desc] nvarchar(255) NULL,
-    [CustGrp_Status_ID] int NULL DEFAULT 0
+    [CompID] int NULL DEFAULT 0,
+    [BranchID] int NULL DEFAULT 0
 );
 GO
 -- frm_CustomerTree_Settinges reads Up_Tolevel, Level1 to Level5, All_level, G_St and P_St as columns 5 to 13 (in its update's order).
@@ -1194,10 +1195,11 @@ CREATE TABLE [dbo].[PaymentProcessor] (
     [Process_ID] int NULL DEFAULT 0
 );
 GO
+-- In the order of its insert: FillPaymentTypeCombos takes the key from column 0 and the name from 1.
 CREATE TABLE [dbo].[PaymentsTypes] (
+    [Pymnt_Type_ID] int NULL DEFAULT 0,
     [ADesc] nvarchar(255) NULL,
-    [EDesc] nvarchar(255) NULL,
-    [Pymnt_Type_ID] int NULL DEFAULT 0
+    [EDesc] nvarchar(255) NULL
 );
 GO
 CREATE TABLE [dbo].[PaymentTaxFree] (
@@ -1281,20 +1283,22 @@ CREATE TABLE [dbo].[PrinterInformation] (
     [PrinterName] nvarchar(255) NULL
 );
 GO
--- In the order of ProductData's insert: the product trees read P_ADesc and P_EDesc as columns 3 and 21 of SELECT *.
+-- In the table's own order, which ProductData's copy (INSERT INTO Products SELECT with no column list) names column by column.
 CREATE TABLE [dbo].[Products] (
     [P_ID] nvarchar(50) NULL,
+    [P_SubCat_No] int NULL DEFAULT 0,
     [P_Barcode] nvarchar(50) NULL,
     [p_SrlNo] nvarchar(255) NULL,
     [P_ADesc] nvarchar(255) NULL,
     [P_Unit_No] int NULL DEFAULT 0,
-    [P_Store_No] int NULL DEFAULT 0,
     [P_Cat_No] int NULL DEFAULT 0,
-    [P_SubCat_No] int NULL DEFAULT 0,
+    [P_Store_No] int NULL DEFAULT 0,
     [P_Tax] float NULL DEFAULT 0,
     [P_Price1] float NULL DEFAULT 0,
     [P_Price2] float NULL DEFAULT 0,
     [P_Price3] float NULL DEFAULT 0,
+    [P_Services] float NULL DEFAULT 0,
+    [P_Discount] float NULL DEFAULT 0,
     [P_Current_Qnty] int NULL DEFAULT 0,
     [P_Min_Qnty] int NULL DEFAULT 0,
     [P_Max_Qnty] int NULL DEFAULT 0,
@@ -1302,8 +1306,7 @@ CREATE TABLE [dbo].[Products] (
     [P_Start_Qty] float NULL DEFAULT 0,
     [P_Cost] float NULL DEFAULT 0,
     [P_Points] int NULL DEFAULT 0,
-    [P_Services] float NULL DEFAULT 0,
-    [P_Discount] float NULL DEFAULT 0,
+    [P_Image] varbinary(max) NULL,
     [P_EDesc] nvarchar(255) NULL,
     [P_IsActive] bit NULL DEFAULT 0,
     [P_IsVisible] bit NULL DEFAULT 0,
@@ -1319,14 +1322,13 @@ CREATE TABLE [dbo].[Products] (
     [SupplierNo] int NULL DEFAULT 0,
     [ValidPeriod] nvarchar(50) NULL,
     [QtyLessThanZero] bit NULL DEFAULT 0,
+    [ManufacturingQty] float NULL DEFAULT 0,
     [Deducted_expense] bit NULL DEFAULT 0,
     [DateValidPeriod] datetime NULL,
     [EBT] bit NULL DEFAULT 0,
     [RequestID] bit NULL DEFAULT 0,
-    [CompID] int NULL DEFAULT 0,
     [BranchID] int NULL DEFAULT 0,
-    [P_Image] varbinary(max) NULL,
-    [ManufacturingQty] float NULL DEFAULT 0
+    [CompID] int NULL DEFAULT 0
 );
 GO
 CREATE TABLE [dbo].[PurchaseSlaveTable] (
@@ -2168,10 +2170,11 @@ CREATE TABLE [dbo].[UnitProductConvertion] (
     [SmallUnitBarcod] nvarchar(255) NULL
 );
 GO
+-- In the order of UnitData's insert: FillUnitCombo takes the key from column 0 and the names from 1 and 2.
 CREATE TABLE [dbo].[Units] (
+    [Unit_ID] int NULL DEFAULT 0,
     [Unit_ADesc] nvarchar(255) NULL,
-    [Unit_EDesc] nvarchar(255) NULL,
-    [Unit_ID] int NULL DEFAULT 0
+    [Unit_EDesc] nvarchar(255) NULL
 );
 GO
 -- In the order of its insert: frm_UserGroups reads the names as columns 1 and 2.
@@ -3139,7 +3142,9 @@ CREATE PROCEDURE [dbo].[SP_Select_BankBranches_ByBankID]
     @BankID int
 AS
 BEGIN
-    SELECT * FROM BankBranches WHERE Bank_No = @BankID ORDER BY Bank_Branch_ID;
+    -- The branch's key and name first: frm_BankBranch's tree and FillBankBranchCombo read columns 0 and 1.
+    SELECT Bank_Branch_ID, Bank_Branch_AName, Bank_Branch_EName, Bank_No, Bank_Branch_Address, Bank_Branch_Tel, Bank_Branch_Fax, BankAcc
+    FROM BankBranches WHERE Bank_No = @BankID ORDER BY Bank_Branch_ID;
 END
 
 GO
@@ -4026,7 +4031,11 @@ GO
 CREATE PROCEDURE [dbo].[SP_Select_ProductInformations_ByDetailsID] @PCatNo int = NULL, @PSubCatNo int = NULL, @CompID int = NULL, @BranchID int = NULL
 AS
 BEGIN
-    SELECT * FROM Products WHERE P_Cat_No = @PCatNo AND P_SubCat_No = @PSubCatNo AND CompID = @CompID AND BranchID = @BranchID ORDER BY P_ID;
+    -- The columns of ProductData's other by-details queries: the product trees read P_ADesc as column 3 and P_EDesc as 21.
+    SELECT P_ID, P_Barcode, p_SrlNo, P_ADesc, P_Start_Qty, P_Unit_No, P_Cat_No, P_SubCat_No, P_Store_No, P_Tax, P_Price1,
+           P_Price2, P_Price3, P_Current_Qnty, P_Min_Qnty, P_Max_Qnty, P_Notes, P_Cost, P_Points, P_Services, P_Discount, P_EDesc, P_IsActive, P_IsVisible,
+           P_ImagePath, Product_Quantity, IsScale, UpperDiscount, firstCost, lastcost, LowerCost, HeightCost
+    FROM Products WHERE P_Cat_No = @PCatNo AND P_SubCat_No = @PSubCatNo AND CompID = @CompID AND BranchID = @BranchID ORDER BY P_ID;
 END
 GO
 CREATE PROCEDURE [dbo].[SP_Delete_SubCategory] @SubCatID int = NULL, @CompID int = NULL, @BranchID int = NULL
