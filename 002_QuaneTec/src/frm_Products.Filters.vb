@@ -1,17 +1,23 @@
 Partial Public Class frm_Products
     ''' <summary>
-    ''' A new main category refills the sub-categories (when their box is ticked) and the stock
-    ''' count, as ticking the sub-category box does.
+    ''' A new main category refills the stock count, as ticking the sub-category box does: while
+    ''' that box is ticked the change of index does it with the sub-categories of the new main
+    ''' category, else the user's choice does it, so a choice runs it once.
     ''' </summary>
     Private Sub ComMainCategories_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles ComMainCategories.SelectionChangeCommitted
-        CB_Categories_CheckedChanged(sender, e)
+        If Not CB_Categories.Checked Then CB_Categories_CheckedChanged(sender, e)
+    End Sub
+    Private Sub ComMainCategories_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComMainCategories.SelectedIndexChanged
+        If CB_Categories.Checked Then CB_Categories_CheckedChanged(sender, e)
     End Sub
 
     ''' <summary>
     ''' The listing of all materials follows the chosen sub-category and store; a count typed in by
-    ''' hand is left as it is.
+    ''' hand is left as it is. The sub-category filters only while its box is ticked; unticked,
+    ''' FillItem refills this list itself, and following that change would call it without end.
     ''' </summary>
     Private Sub ComCategories_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComCategories.SelectedIndexChanged, cmbAllStores.SelectionChangeCommitted
+        If sender Is ComCategories AndAlso Not CB_Categories.Checked Then Exit Sub
         If CB_Inventoryofallmaterials.Checked Then FillItem()
     End Sub
 
