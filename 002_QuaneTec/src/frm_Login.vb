@@ -1778,6 +1778,8 @@ Public Class frm_Login
             Me.Hide()
             Ofrm_language.Select()
             Ofrm_language.ShowDialog()
+            ' Mono leaves this window disabled when the wizard's nested dialogs end.
+            Me.Enabled = True
         End If
         Dim fileName As String
         fileName = Path.Combine(Directory.GetCurrentDirectory(), "pos.txt")
