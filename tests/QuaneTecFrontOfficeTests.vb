@@ -27,7 +27,7 @@ Public Class QuaneTecFrontOfficeTests
     End Sub
 
     ' A cashier saved as the user card saves one opens the screen as the login opens it (its Load
-    ' reads the cashier's rights) and sells an item by its barcode up to the payment screen.
+    ' reads the cashier's rights) and sells an item by its barcode, paid in cash: the invoice is saved with its line.
     <Fact>
     Public Sub CashierOpensTheSalesScreenAndSellsAnItemByBarcode()
         UserData.AddUser(21, "sara", "1", "Sara", 2, 1, "", "", "", Date.Today, Date.Today, 1, "", 1, 0, 1, 1)
@@ -49,14 +49,11 @@ Public Class QuaneTecFrontOfficeTests
                               Assert.Equal("Tea", frm.nformationOFOrdersGV.Rows(0).Cells("Col_Column1").Value)
                               Assert.Equal(5.0, CDbl(frm.nformationOFOrdersGV.Rows(0).Cells("Col_Column2").Value))
                               Assert.Equal("5.000 JD", frm.lblSubTotal.Text)
-                              Dim paying As frmPayment2 = Nothing
-                              Screens.WhenOpen(Of frmPayment2)(Sub(p)
-                                                                   paying = p
-                                                                   p.Close()
-                                                               End Sub)
+                              Screens.WhenOpen(Of frmPayment2)(Sub(p) Screens.Press(p, "BtnCash", "btnDone"))
                               frm.btn_Total.PerformClick()
-                              Assert.NotNull(paying)
+                              Assert.Equal(0, frm.nformationOFOrdersGV.Rows.Count)
                           End Using
                       End Sub)
+        Assert.Equal(5.0, CDbl(db.Scalar("SELECT SUM(Qty * Sell_Price) FROM SlaveInv WHERE Ptoducts_Desc = N'Tea'")))
     End Sub
 End Class

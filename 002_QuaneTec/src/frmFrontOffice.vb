@@ -580,7 +580,7 @@ Partial Public Class frmFrontOffice
 
     Private stCompInfo As POSBuissnes.A_SharedClass.stCompanyInfo
     Private stPoint As POSBuissnes.A_SharedClass.stPointInfo
-    Dim DtTax As DataTable
+    Dim DtTax As New DataTable
     Private oShared As POSBuissnes.A_SharedClass
 
     Private Btn_Copy As PictureBox
