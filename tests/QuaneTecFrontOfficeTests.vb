@@ -35,7 +35,7 @@ Public Class QuaneTecFrontOfficeTests
                                    "", False, "", False, "", False, False, False, "", False, False, False, False, False, False, False, False, False,
                                    "", False, "", False, False, False, 0, False, False, False, False, "", "0", 1, 1, False)
         db.Scalar("INSERT INTO SubCategories (Sub_Cat_ID, Sub_Cat_ADesc, Sub_Cat_EDesc, Cat_No, IsVisible, IsCombo, CompID, BranchID) VALUES (92, N'Drinks', N'Drinks', 1, 1, 0, 1, 1)")
-        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_SubCat_No, P_Cat_No, P_Unit_No, P_Tax, P_Price1, P_Cost, P_Current_Qnty, P_IsActive, P_IsVisible, CompID, BranchID) VALUES (N'9201', N'9201', N'Tea', N'Tea', 92, 1, 1, 1, 5, 2, 10, 1, 1, 1, 1)")
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_SubCat_No, P_Cat_No, P_Unit_No, P_Tax, P_Price1, P_Cost, P_Current_Qnty, P_IsActive, P_IsVisible, CompID, BranchID) VALUES (N'9201', N'9201', N'Sage', N'Sage', 92, 1, 1, 1, 5, 2, 10, 1, 1, 1, 1)")
         Screens.OnSta(Sub()
                           Using frm As New frmFrontOffice
                               frm.dtCashier = POSBuissnes.User.GetUserInformations_ByIDAndPassword(21, "1", 1, 1).Tables(0)
@@ -46,7 +46,7 @@ Public Class QuaneTecFrontOfficeTests
                               frm.tbBarCode.Text = "9201"
                               frm.AddProductToGVByBarcode(False)
                               Assert.Equal(1, frm.nformationOFOrdersGV.Rows.Count)
-                              Assert.Equal("Tea", frm.nformationOFOrdersGV.Rows(0).Cells("Col_Column1").Value)
+                              Assert.Equal("Sage", frm.nformationOFOrdersGV.Rows(0).Cells("Col_Column1").Value)
                               Assert.Equal(5.0, CDbl(frm.nformationOFOrdersGV.Rows(0).Cells("Col_Column2").Value))
                               Assert.Equal("5.000 JD", frm.lblSubTotal.Text)
                               Screens.WhenOpen(Of frmPayment2)(Sub(p) Screens.Press(p, "BtnCash", "btnDone"))
@@ -54,6 +54,6 @@ Public Class QuaneTecFrontOfficeTests
                               Assert.Equal(0, frm.nformationOFOrdersGV.Rows.Count)
                           End Using
                       End Sub)
-        Assert.Equal(5.0, CDbl(db.Scalar("SELECT SUM(Qty * Sell_Price) FROM SlaveInv WHERE Ptoducts_Desc = N'Tea'")))
+        Assert.Equal(5.0, CDbl(db.Scalar("SELECT SUM(Qty * Sell_Price) FROM SlaveInv WHERE Ptoducts_Desc = N'Sage'")))
     End Sub
 End Class
