@@ -1,0 +1,36 @@
+Imports System.IO
+Imports POSBuissnes
+Imports QuaneTec
+
+' The kitchen's order screen 1, created as the main window creates it and shown modeless.
+<Collection("WizardDatabase")>
+Public Class QuaneTecOrderScreenTests
+    Private ReadOnly db As WizardDatabase
+
+    Public Sub New(db As WizardDatabase)
+        Me.db = db
+        Directory.SetCurrentDirectory(db.Folder)
+        PrintCrystalReport.r_CompID = 1
+        PrintCrystalReport.r_BranchID = 1
+    End Sub
+
+    ' A takeaway invoice saved as the sale saves it (InvoiceDataAcces.AddNew_MasterInvoice), with a
+    ' line of a subcategory sent to screen 1, is shown on the screen under its number.
+    <Fact>
+    Public Sub OpenInvoiceIsShownOnOrderScreen1()
+        db.Scalar("INSERT INTO SubCategories (Sub_Cat_ID, Sub_Cat_ADesc, Sub_Cat_EDesc, Cat_No, Secondary_Printer, IsVisible, IsCombo, CompID, BranchID) VALUES (93, N'Grill', N'Grill', 1, N'1', 1, 0, 1, 1)")
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_SubCat_No, P_Cat_No, P_Unit_No, P_Tax, P_Price1, P_Cost, P_Current_Qnty, P_IsActive, P_IsVisible, CompID, BranchID) VALUES (N'9301', N'9301', N'Kebab', N'Kebab', 93, 1, 1, 1, 4, 2, 10, 1, 1, 1, 1)")
+        db.Scalar("INSERT INTO MasterInvoice (Invoice_No, Sell_Date, Sell_Time, Cashier_No, point_No, Branch_No, Customer_No, Order_Type_No, Paid_Value, payment_type_No, CompID) VALUES (73, CONVERT(Date, SYSDATETIME()), SYSDATETIME(), 1, 1, 1, 0, 1, 4, 1, 1)")
+        db.Scalar("INSERT INTO SlaveInv (Inv_No, POSNo, BranchNo, Item_Barcode, Unit_Price, Sell_Price, Qty, Ptoducts_Desc, Sub_Cat_ID, IndexRow, CompID) VALUES (73, 1, 1, N'9301', 4, 4, 2, N'Kebab', 93, 1, 1)")
+        ' The shift's hours, as the login reads them from settings 147 and 148.
+        modGame.StartTime = "00:00"
+        modGame.EndTime = "23:59"
+        Screens.OnSta(Sub()
+                          Using screen As New frm_OrderSecreen1X
+                              screen.Show()
+                              Dim shown = Enumerable.Range(1, 8).Select(Function(n) Screens.Find(Of Label)(screen, "LblOrderNo" & n)).Where(Function(l) l.Parent.Visible AndAlso CStr(l.Tag) = "73")
+                              Assert.Equal("73", Assert.Single(shown).Text)
+                          End Using
+                      End Sub)
+    End Sub
+End Class
