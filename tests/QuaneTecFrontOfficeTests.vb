@@ -10,7 +10,6 @@ Public Class QuaneTecFrontOfficeTests
     Public Sub New(db As WizardDatabase)
         Me.db = db
         Directory.SetCurrentDirectory(db.Folder)
-        File.WriteAllText(Path.Combine(db.Folder, "Tos.txt"), "till")
     End Sub
 
     <Fact>

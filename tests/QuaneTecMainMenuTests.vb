@@ -8,7 +8,6 @@ Public Class QuaneTecMainMenuTests
     Public Sub New(db As WizardDatabase)
         Directory.SetCurrentDirectory(db.Folder)
         File.WriteAllText("pos.txt", "1")
-        File.WriteAllText("Tos.txt", "till")
         PrintCrystalReport.r_CompID = 1
         PrintCrystalReport.r_BranchID = 1
     End Sub

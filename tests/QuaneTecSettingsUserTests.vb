@@ -73,7 +73,6 @@ Public Class QuaneTecSettingsUserTests
 
     ' The settings screen as the main window opens it, with the files that Load reads beside CS.txt.
     Private Sub OnSettings(act As Action(Of frm_ProgramSettings))
-        File.WriteAllText(Path.Combine(db.Folder, "Tos.txt"), "cash")
         File.WriteAllText(Path.Combine(db.Folder, "water.txt"), "0")
         OnSta(Sub()
                   Using settings As New frm_ProgramSettings

@@ -26,6 +26,8 @@ Public Class WizardDatabase
         ' The same connection string as the wizard's CreateCSFile.
         Dim cs = "Data Source=" & Server & ";User Id=sa;Password=pos;Connect Timeout=45;Initial Catalog=" & Name & ";"
         File.WriteAllText(Path.Combine(Folder, "CS.txt"), SharedModule.Encrypt(cs))
+        ' A till, not the head office; written once, since the login leaves its reader of it open.
+        File.WriteAllText(Path.Combine(Folder, "Tos.txt"), "till")
         DataInserted = BranchsData.InsertData("superdemo", Name, Net.Dns.GetHostName(), "")
         PointOfSalesData.DeletePoints_Informations(1, 1)
         PointOfSalesData.AddPoints_Informations("1", "Pos1", "Pos1", 1, Net.Dns.GetHostName(), Net.Dns.GetHostName(), "", "", "", "", "", 1)
