@@ -26,7 +26,7 @@ Public Class QuaneTecFrontOfficeTests
     End Sub
 
     ' A cashier saved as the user card saves one opens the screen as the login opens it (its Load
-    ' reads the cashier's rights) and sells an item by its barcode, paid in cash: the invoice is saved with its line.
+    ' reads the cashier's rights) and sells an item by its barcode, paid in cash: the invoice is saved with its line and the item leaves the stock.
     <Fact>
     Public Sub CashierOpensTheSalesScreenAndSellsAnItemByBarcode()
         UserData.AddUser(21, "sara", "1", "Sara", 2, 1, "", "", "", Date.Today, Date.Today, 1, "", 1, 0, 1, 1)
@@ -54,5 +54,6 @@ Public Class QuaneTecFrontOfficeTests
                           End Using
                       End Sub)
         Assert.Equal(5.0, CDbl(db.Scalar("SELECT SUM(Qty * Sell_Price) FROM SlaveInv WHERE Ptoducts_Desc = N'Sage'")))
+        Assert.Equal(9.0, CDbl(db.Scalar("SELECT P_Current_Qnty FROM Products WHERE P_Barcode = N'9201'")))
     End Sub
 End Class

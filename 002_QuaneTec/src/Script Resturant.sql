@@ -2710,8 +2710,9 @@ BEGIN
 END
 -- The gift-voucher validity (114) and the return period (130) are day counts of 1 to 365.
 UPDATE SettingsProgram SET Status = N'1' WHERE ID IN (114, 130);
--- Company 1, which the wizard's company step updates and the reports join to their rows.
-INSERT INTO Company_Informations (Comp_ID, CompID, BranchID) VALUES (1, 1, 1);
+-- Company 1, which the wizard's company step updates and the reports join to their rows; its name
+-- and tax number are read as text before the branch (A_SharedClass.Get_CompanyInfo).
+INSERT INTO Company_Informations (Comp_ID, Comp_AName, Comp_EName, Tax_Number, CompID, BranchID) VALUES (1, N'', N'', N'', 1, 1);
 -- Setting 195 (arrSetting(194)) is the point's currency, a CurrencySetting row; the sales screen
 -- shows its code beside the totals. Setting 240 is the font size of the sales screen's customer list.
 UPDATE SettingsProgram SET Status = N'1' WHERE ID = 195;

@@ -522,7 +522,7 @@ Partial Public Class frmFrontOffice
     Dim CardSetting As String
 
     Dim BlackCounter As Integer
-    Dim TableNRIDBlack As Integer
+    Dim TableNRIDBlack As Integer = -1
 
     ''' <summary>
     ''' All five are Strings.
