@@ -48,12 +48,16 @@ Public Class QuaneTecFrontOfficeTests
                               Assert.Equal("Sage", frm.nformationOFOrdersGV.Rows(0).Cells("Col_Column1").Value)
                               Assert.Equal(5.0, CDbl(frm.nformationOFOrdersGV.Rows(0).Cells("Col_Column2").Value))
                               Assert.Equal("5.000 JD", frm.lblSubTotal.Text)
+                              ' The same item again from its group's button.
+                              CType(frm.groupItemPNL.Controls("92"), Button).PerformClick()
+                              CType(frm.itemOfGroupPNL.Controls("btn9201"), Button).PerformClick()
+                              Assert.Equal("10.000 JD", frm.lblSubTotal.Text)
                               Screens.WhenOpen(Of frmPayment2)(Sub(p) Screens.Press(p, "BtnCash", "btnDone"))
                               frm.btn_Total.PerformClick()
                               Assert.Equal(0, frm.nformationOFOrdersGV.Rows.Count)
                           End Using
                       End Sub)
-        Assert.Equal(5.0, CDbl(db.Scalar("SELECT SUM(Qty * Sell_Price) FROM SlaveInv WHERE Ptoducts_Desc = N'Sage'")))
-        Assert.Equal(9.0, CDbl(db.Scalar("SELECT P_Current_Qnty FROM Products WHERE P_Barcode = N'9201'")))
+        Assert.Equal(10.0, CDbl(db.Scalar("SELECT SUM(Qty * Sell_Price) FROM SlaveInv WHERE Ptoducts_Desc = N'Sage'")))
+        Assert.Equal(8.0, CDbl(db.Scalar("SELECT P_Current_Qnty FROM Products WHERE P_Barcode = N'9201'")))
     End Sub
 End Class

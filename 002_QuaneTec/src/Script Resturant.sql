@@ -2717,6 +2717,8 @@ INSERT INTO Company_Informations (Comp_ID, Comp_AName, Comp_EName, Tax_Number, C
 -- shows its code beside the totals. Setting 240 is the font size of the sales screen's customer list.
 UPDATE SettingsProgram SET Status = N'1' WHERE ID = 195;
 UPDATE SettingsProgram SET Status = N'12' WHERE ID = 240;
+-- Settings 259 and 260 are the font sizes of the sales screen's item buttons and their price labels.
+UPDATE SettingsProgram SET Status = N'10' WHERE ID IN (259, 260);
 -- Settings 58 to 82 and 94 are the sales screen's colours (ARGB as text, read by fillFromColors):
 -- white panels and rows, black text, navy selected rows with white text.
 UPDATE SettingsProgram SET Status = N'-1' WHERE ID BETWEEN 58 AND 82;

@@ -105,6 +105,7 @@ Partial Public Class frmFrontOffice
         bAllowCallingbtn_Total_Click = True
         AllowToSaveInvoice = True
         AllowIncreaseQty = True
+        isClick = True
         ResetLabels()
         tbBarCode.Focus()
     End Sub

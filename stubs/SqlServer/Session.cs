@@ -816,7 +816,8 @@ public class Session
             {
                 int b = r.ReadByte();
                 if (b == 0x80 || b == 0xFF) break;
-                string pn = Encoding.Unicode.GetString(r.ReadBytes(b * 2));
+                // SQL Server matches names as it compares text, ignoring trailing spaces ("@P_SubCat_No ").
+                string pn = Encoding.Unicode.GetString(r.ReadBytes(b * 2)).TrimEnd();
                 byte status = r.ReadByte();
                 var t = TdsType.ReadInfo(r);
                 args.Add((pn == "" ? null : pn, t.ReadValue(r), (status & 1) != 0)); types.Add(t);
