@@ -1546,6 +1546,10 @@ CREATE TABLE [dbo].[SettingAccount] (
     [VtRP] int NULL DEFAULT 0
 );
 GO
+-- Branch 1's accounts: the supplier card reads its Suppliers account (SupplierNewData.GetSuppAccSetting),
+-- the accounting screen (AccountSetting) sets them.
+INSERT INTO SettingAccount (BranchNo) VALUES (1);
+GO
 CREATE TABLE [dbo].[SettingsProgram] (
     [PointNumber] int NULL DEFAULT 0,
     [ID] int NULL DEFAULT 0,
@@ -2833,7 +2837,7 @@ CREATE PROCEDURE [dbo].[SP_GetLastSrl_Unit]
     @UnitID int OUTPUT
 AS
 BEGIN
-    SELECT @UnitID = ISNULL(MAX(Unit_ID), 0) + 1 FROM [Units];
+    SELECT @UnitID = ISNULL(MAX(Unit_ID), 0) FROM [Units];
     SELECT @UnitID;
 END
 
@@ -2908,7 +2912,7 @@ CREATE PROCEDURE [dbo].[SP_GetLastSrl_MainCategory]
     @BranchID int = NULL
 AS
 BEGIN
-    SELECT @CatID = ISNULL(MAX(Cat_ID), 0) + 1 FROM [MainCategories] WHERE CompID = @CompID AND BranchID = @BranchID;
+    SELECT @CatID = ISNULL(MAX(Cat_ID), 0) FROM [MainCategories] WHERE CompID = @CompID AND BranchID = @BranchID;
     SELECT @CatID;
 END
 
@@ -3560,7 +3564,7 @@ CREATE PROCEDURE [dbo].[SP_GetLastSrl_Crrency]
     @CurID int OUTPUT
 AS
 BEGIN
-    SELECT @CurID = ISNULL(MAX(Cur_ID), 0) + 1 FROM [Currency];
+    SELECT @CurID = ISNULL(MAX(Cur_ID), 0) FROM [Currency];
     SELECT @CurID;
 END
 
@@ -3569,7 +3573,7 @@ CREATE PROCEDURE [dbo].[SP_GetLastSrl_Crrency2]
     @CurID int OUTPUT
 AS
 BEGIN
-    SELECT @CurID = ISNULL(MAX(CurrencyID), 0) + 1 FROM CurrencySetting;
+    SELECT @CurID = ISNULL(MAX(CurrencyID), 0) FROM CurrencySetting;
     SELECT @CurID;
 END
 
@@ -3598,8 +3602,8 @@ AS
 BEGIN
     IF EXISTS (SELECT 1 FROM [Stores] WHERE Store_AName = @StoreAName AND CompID = @CompID AND BranchNo = @BranchNo)
         RETURN -1;
-    INSERT INTO [Stores] (Store_ID, Store_AName, Store_EName, Store_Address, Store_Phone1, Store_Phone2, Store_Notes, SalesStore, PurchasesStore, CostAccount, CompID, BranchNo)
-    VALUES (@StoreID, @StoreAName, @StoreEName, @StoreAddress, @StorePhone1, @StorePhone2, @StoreNotes, @SalesStore, @PurchasesStore, @CostAccount, @CompID, @BranchNo);
+    INSERT INTO [Stores] (Store_ID, Store_AName, Store_EName, Store_Address, Store_Phone1, Store_Phone2, Store_Notes, SalesStore, PurchasesStore, CostAccount, CompID, BranchNo, BranchID)
+    VALUES (@StoreID, @StoreAName, @StoreEName, @StoreAddress, @StorePhone1, @StorePhone2, @StoreNotes, @SalesStore, @PurchasesStore, @CostAccount, @CompID, @BranchNo, @BranchNo);
     RETURN 1;
 END
 
@@ -3659,7 +3663,7 @@ CREATE PROCEDURE [dbo].[SP_GetLastSrl_Store]
     @BranchID int
 AS
 BEGIN
-    SELECT @StoreID = ISNULL(MAX(Store_ID), 0) + 1 FROM Stores WHERE CompID = @CompID AND BranchNo = @BranchID;
+    SELECT @StoreID = ISNULL(MAX(Store_ID), 0) FROM Stores WHERE CompID = @CompID AND BranchNo = @BranchID;
     SELECT @StoreID;
 END
 
@@ -4095,7 +4099,7 @@ GO
 CREATE PROCEDURE [dbo].[SP_GetLastSrl_SubCategory] @subCatID int = NULL OUTPUT, @CompID int = NULL, @BranchID int = NULL
 AS
 BEGIN
-    SELECT @subCatID = ISNULL(MAX(Sub_Cat_ID), 0) + 1 FROM SubCategories WHERE CompID = @CompID AND BranchID = @BranchID;
+    SELECT @subCatID = ISNULL(MAX(Sub_Cat_ID), 0) FROM SubCategories WHERE CompID = @CompID AND BranchID = @BranchID;
     SELECT @subCatID;
 END
 GO
@@ -4208,7 +4212,8 @@ BEGIN
     END
 END
 GO
--- Taxes (TaxData): @Type Select / SelectIsVisable / Insert (RETURN -1 duplicate name, 0 saved) / Update.
+-- Taxes (TaxData): @Type Select / SelectIsVisable / GetTax (by ID) / GetLastSrTax (the last number) /
+-- Insert (RETURN -1 duplicate name, 0 saved) / Update.
 CREATE PROCEDURE [dbo].[SP_SelectAll_TaxValues]
     @Type nvarchar(50) = NULL, @Tax_ID int = NULL, @TaxARDesc nvarchar(255) = NULL, @TAXEnDesc nvarchar(255) = NULL,
     @Tax_Value float = NULL, @CBISActive bit = NULL
@@ -4218,7 +4223,7 @@ BEGIN
     BEGIN
         IF EXISTS (SELECT 1 FROM Tax WHERE TaxARDesc = @TaxARDesc) RETURN -1;
         INSERT INTO Tax (Tax_ID, TaxARDesc, TAXEnDesc, Tax_Value, NORSANIAActive)
-        SELECT ISNULL(MAX(Tax_ID), 0) + 1, @TaxARDesc, @TAXEnDesc, @Tax_Value, @CBISActive FROM Tax;
+        VALUES (@Tax_ID, @TaxARDesc, @TAXEnDesc, @Tax_Value, @CBISActive);
         RETURN 0;
     END
     IF @Type = N'Update'
@@ -4230,6 +4235,10 @@ BEGIN
     -- FillTaxValueCombos reads the ID and the rate (the shown text the card's prices use) by position.
     IF @Type = N'SelectIsVisable'
         SELECT Tax_ID, Tax_Value, TaxARDesc, TAXEnDesc, NORSANIAActive FROM Tax WHERE NORSANIAActive = 1 ORDER BY Tax_ID;
+    ELSE IF @Type = N'GetTax'
+        SELECT * FROM Tax WHERE Tax_ID = @Tax_ID;
+    ELSE IF @Type = N'GetLastSrTax'
+        SELECT ISNULL(MAX(Tax_ID), 0) FROM Tax;
     ELSE
         SELECT * FROM Tax ORDER BY Tax_ID;
     RETURN 0;

@@ -16,7 +16,7 @@ Public Class frm_MoveQuantity
         SharedFunction.ChangeLanguage(Me)
         SharedFunction.ChangeLanguageGrid(gvInventoryProduct)
 
-        cmbFromStore.DataSource = Store.GetAll_StoreInformations(variables.CompID, variables.LocalBranchNo)
+        cmbFromStore.DataSource = Store.GetAll_StoreInformations(variables.CompID, variables.LocalBranchNo).Tables(0)
         If InterfaceArabic = InterfaceLanguage Then
             cmbFromStore.DisplayMember = "Store_AName"
         Else

@@ -153,8 +153,7 @@ Partial Public Class frm_Products
             Dim defQty As Double
             Dim defCost As Double
             ' The count table is loaded only while it has no rows. Later additions reuse it, so
-            ' counts for several products build up in one grid. A Nothing table throws here, and
-            ' the error goes only to Debug output.
+            ' counts for several products build up in one grid.
             If dtInventoryProductEmpty.Rows.Count = 0 Then dtInventoryProductEmpty = Product.dtGetProductJard(Val(txtSearchBarcod.Text), CompID, cmbBranches.SelectedValue)
             dtInventoryProduct = Product.SelectMaterialinventoriesByBarcodID(txtSearchBarcod.Text, cmbAllStores.SelectedValue, CompanyIncludeTax, SalePriceType, CompID, cmbBranches.SelectedValue)
             If dtInventoryProduct.Rows.Count > 0 Then

@@ -311,13 +311,13 @@ Partial Public Class frm_Products
     Private arrSetting() As String
 
     ''' <summary>
-    ''' These tables are Nothing until filled, so code that reads a grid's source before loading it
+    ''' These tables but the stock count's (which starts empty) are Nothing until filled, so code that reads a grid's source before loading it
     ''' must check for Nothing first.
     ''' </summary>
     Private dtScaleItem As DataTable
     Private dtCostProduct As DataTable
     Private dtInventoryProduct As DataTable
-    Private dtInventoryProductEmpty As DataTable
+    Private dtInventoryProductEmpty As New DataTable
     Private ChangedDT As DataTable
     ''' <summary>
     ''' A DirectoryInfo caches Exists and the attributes from its first read. Call Refresh after the

@@ -165,7 +165,7 @@ Public Class frm_RelatedMaterialOfProduct2
                 For i As Integer = 0 To dtTableInformation.Rows.Count - 1
                     ' Table row i and grid row i are read together, so the grid must show the rows
                     ' in table order. EditedFormattedValue picks up a quantity still being edited.
-                    RelatedMaterialOfProduct.addBarcod(dtTableInformation.Rows(i).Item("P_Barcod"), dtTableInformation.Rows(i).Item("Barcod"), GV_Details.Rows(i).Cells("Quntity").EditedFormattedValue, cmbsubGroup.SelectedValue)
+                    RelatedMaterialOfProduct.addBarcod(dtTableInformation.Rows(i).Item("P_Barcod"), dtTableInformation.Rows(i).Item("Barcod"), GV_Details.Rows(i).Cells("Col_Qty").EditedFormattedValue, cmbsubGroup.SelectedValue)
                 Next
             End If
             frmMsg = New frm_Msg(SharedFunction.ChangeMessages("SaveSuccessfully"), False, 0)

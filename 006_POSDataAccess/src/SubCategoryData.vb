@@ -351,7 +351,7 @@ Public Shared Function SelectAll_SubCategoryInformations(ByVal CompId As Integer
         Try
             Con.Open()
             Cmd.ExecuteScalar()
-            ' The procedure hands the new serial back only through the output parameter, so the
+            ' The procedure hands the last serial back only through the output parameter, so the
             ' ExecuteScalar result is ignored. A DBNull output makes CInt throw. That is caught,
             ' and the function ends with Integer's default value of 0.
             subCatID = CInt(Cmd.Parameters("@subCatID").Value)
