@@ -89,4 +89,21 @@ Public Class QuaneTecProductsTests
               End Sub)
         Assert.Equal(6, CInt(db.Scalar("SELECT P_Current_Qnty FROM Products WHERE P_ID = '7040001'")))
     End Sub
+    ' The card's tree lists each main group with its sub-groups and their items.
+    <Fact>
+    Public Sub TreeListsSubGroupsAndTheirItems()
+        Category(705, 7051, "Tea")
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_Cat_No, P_SubCat_No, P_IsActive, CompID, BranchID) VALUES ('7050001', '7050001', 'Green tea', 'Green tea', 705, 7051, 1, 1, 1)")
+        Dim names As New List(Of String)
+        OnSta(Sub()
+                  Using card As New frm_Products
+                      card.Show()
+                      For Each subGroup As TreeNode In card.TreeProduct.Nodes.Cast(Of TreeNode)().First(Function(n) n.Tag.ToString = "705").Nodes
+                          names.Add(subGroup.Text)
+                          names.AddRange(subGroup.Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text))
+                      Next
+                  End Using
+              End Sub)
+        Assert.Equal({"Tea", "Green tea"}, names.ToArray())
+    End Sub
 End Class

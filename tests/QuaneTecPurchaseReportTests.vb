@@ -71,4 +71,45 @@ Public Class QuaneTecPurchaseReportTests
                           End Using
                       End Sub)
     End Sub
+    ' A purchase invoice of two items from a supplier, closed on the payment window, raises their
+    ' stock by what was bought; a purchase return takes it out again.
+    <Fact>
+    Public Sub PurchaseRaisesTheStockAndItsReturnLowersIt()
+        db.Scalar("INSERT INTO Suppliers (Sup_ID, Sup_Name, CompID, BranchID) VALUES (85, N'Mills', 1, 1)")
+        db.Scalar("INSERT INTO MainCategories (Cat_ID, Cat_ADesc, Cat_EDesc, CompID, BranchID) VALUES (85, N'Grain', N'Grain', 1, 1)")
+        db.Scalar("INSERT INTO SubCategories (Sub_Cat_ID, Sub_Cat_ADesc, Sub_Cat_EDesc, Cat_No, CompID, BranchID) VALUES (85, N'Oats', N'Oats', 85, 1, 1)")
+        For Each code In {"8501", "8502"}
+            db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_SubCat_No, P_Cat_No, P_Unit_No, P_Tax, P_Price1, P_Cost, P_Current_Qnty, P_IsActive, CompID, BranchID) VALUES (N'" & code & "', N'" & code & "', N'Oats', N'Oats', 85, 85, 1, 1, 5, 2, 10, 1, 1, 1)")
+        Next
+        db.Scalar("UPDATE UserPremissions SET DeleteItemOfGrid_Password = N'' WHERE User_ID = 1")
+        For Each voucher In {1, 5}
+            Screens.OnSta(Sub()
+                              Using frm As New frmPurchase
+                                  frm.dtCashier = User.GetUserInformations_ByIDAndPassword(1, "1", 1, 1).Tables(0)
+                                  frm.Show()
+                                  frm.cmbSuppliersNames.SelectedValue = 85
+                                  For Each code In {"8501", "8502"}
+                                      frm.tbBarCode.Text = code
+                                      frm.AddProductToGVByBarcode(False)
+                                  Next
+                                  Screens.WhenOpen(Of frmPayment3)(Sub(p)
+                                                                       p.cmbVoucherType.SelectedValue = voucher
+                                                                       p.btn_Done.PerformClick()
+                                                                   End Sub)
+                                  frm.btnTotal.PerformClick()
+                              End Using
+                          End Sub)
+            Assert.Equal(If(voucher = 1, 11, 10), CInt(db.Scalar("SELECT SUM(P_Current_Qnty) / 2 FROM Products WHERE P_Barcode IN (N'8501', N'8502')")))
+        Next
+        ' The day's purchases list both vouchers, and the invoice prints both of its items.
+        Dim listed As DataRow() = Nothing
+        Screens.OnSta(Sub()
+                          Using f As New frm_AllPurchasesOfTheCurrentDay
+                              f.Show()
+                              listed = CType(f.gvAllMasterPurchases.DataSource, DataTable).Select("Sup_Name = 'Mills'")
+                          End Using
+                      End Sub)
+        Assert.Equal(2, listed.Length)
+        Assert.Equal(2, Purchase.PrintPurchases(CInt(listed(1)("Purchase_No"))).Rows.Count)
+    End Sub
 End Class

@@ -847,6 +847,7 @@ Partial Class frmPurchase
         'DataColumn11
         '
         Me.DataColumn11.ColumnName = "ExpairyDate"
+        Me.DataColumn11.DefaultValue = ""
         '
         'TableLayoutPanel1
         '

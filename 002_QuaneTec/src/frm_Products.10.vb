@@ -70,8 +70,8 @@ Partial Public Class frm_Products
         If CB_SortByID.Checked = True Then
             CB_SortByDes.Checked = False
             TreeProduct.Nodes.Clear()
-            ' Falls back to the local branch when no branch is selected. Only the main-category
-            ' query uses this value.
+            ' Falls back to the local branch when no branch is selected, as it is while the card is
+            ' being made (the designer checks this box before the branch list is filled).
             Dim branchsNum = 0
             If cmbBranches.SelectedValue IsNot Nothing Then
                 branchsNum = cmbBranches.SelectedValue
@@ -90,7 +90,7 @@ Partial Public Class frm_Products
                 ' Tags hold IDs as strings: category ID here, sub-category ID at the next level,
                 ' product ID on leaves.
                 tnc.Tag = ds.Tables(0).Rows(i).Item("Cat_ID").ToString
-                ds3 = SubCategory.SelectSubCategoryInformations_ByMainCatIDOrderByID(ds.Tables(0).Rows(i).Item(0).ToString, CompID, cmbBranches.SelectedValue)
+                ds3 = SubCategory.SelectSubCategoryInformations_ByMainCatIDOrderByID(ds.Tables(0).Rows(i).Item(0).ToString, CompID, branchsNum)
                 For j = 0 To ds3.Tables(0).Rows.Count - 1
                     Dim tns As New TreeNode
                     If InterfaceLanguage = InterfaceArabic Then
@@ -102,7 +102,7 @@ Partial Public Class frm_Products
                     End If
 
                     tns.Tag = ds3.Tables(0).Rows(j).Item(0).ToString
-                    ds2 = Product.GetProductInformations_ByDetailsID_OrderByID(ds.Tables(0).Rows(i).Item(0).ToString, ds3.Tables(0).Rows(j).Item(0).ToString, -1, CompID, cmbBranches.SelectedValue)
+                    ds2 = Product.GetProductInformations_ByDetailsID_OrderByID(ds.Tables(0).Rows(i).Item(0).ToString, ds3.Tables(0).Rows(j).Item(0).ToString, -1, CompID, branchsNum)
                     For k = 0 To ds2.Tables(0).Rows.Count - 1
                         Dim tnp As New TreeNode
                         If InterfaceLanguage = InterfaceArabic Then

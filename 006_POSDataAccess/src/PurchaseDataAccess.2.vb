@@ -130,14 +130,15 @@ Cheque_No, Order_Type_No, Paid_Value, Change_Value,SupplierInvoiceNumber,Note,Pu
                 Else
                     DisV = 0
                 End If
-                Bouns = dtInformation.Rows(RowIndex)("Bouns")
+                ' Bouns is optional too: the purchase screen's table (frmPurchase) has no bonus column.
+                If dtInformation.Columns.Contains("Bouns") Then Bouns = dtInformation.Rows(RowIndex)("Bouns")
                 Barcod = dtInformation.Rows(RowIndex)("Barcode")
                 ItemName = dtInformation.Rows(RowIndex)("ItemName")
                 Dim oldQaunt As Double
                 oldQaunt = 0
-                If dtInformation.Columns.Contains("DiscountV") Then
-                    ' OldQty is read only when the DiscountV column exists. A DBNull OldQty counts
-                    ' as 0, which treats the whole line as new stock.
+                If dtInformation.Columns.Contains("OldQty") Then
+                    ' OldQty is read only when the table has it (frmPurchase's has not). A DBNull
+                    ' OldQty counts as 0, which treats the whole line as new stock.
                     If Not IsDBNull(dtInformation.Rows(RowIndex)("OldQty")) Then
                         oldQaunt = dtInformation.Rows(RowIndex)("OldQty")
                     End If
@@ -166,7 +167,7 @@ Cheque_No, Order_Type_No, Paid_Value, Change_Value,SupplierInvoiceNumber,Note,Pu
                                     GoTo EndOfTransaction
                                 End If
                             Else
-                                If AddNew_SalvePurchase(Purchase_No, Barcod, ItemName, dtInformation.Rows(RowIndex)("G_ID"), dtInformation.Rows(RowIndex)("Unit_No"), quantity, dtInformation.Rows(RowIndex)("Services"), dtInformation.Rows(RowIndex)("P_Cost") / ((Tax / 100) + 1), dtInformation.Rows(RowIndex)("Discount"), Tax, True, dtInformation.Rows(RowIndex)("SalePrice") / ((Tax / 100) + 1), dtInformation.Rows(RowIndex)("IndexRow"), cn, dtInformation.Rows(RowIndex)("ExpairyDate"), dtInformation.Rows(RowIndex)("Bouns"), Company_No, Branch_No) = False Then
+                                If AddNew_SalvePurchase(Purchase_No, Barcod, ItemName, dtInformation.Rows(RowIndex)("G_ID"), dtInformation.Rows(RowIndex)("Unit_No"), quantity, dtInformation.Rows(RowIndex)("Services"), dtInformation.Rows(RowIndex)("P_Cost") / ((Tax / 100) + 1), dtInformation.Rows(RowIndex)("Discount"), Tax, True, dtInformation.Rows(RowIndex)("SalePrice") / ((Tax / 100) + 1), dtInformation.Rows(RowIndex)("IndexRow"), cn, dtInformation.Rows(RowIndex)("ExpairyDate"), Bouns, Company_No, Branch_No) = False Then
                                     id = 0
                                     GoTo EndOfTransaction
                                 End If
@@ -184,8 +185,8 @@ Cheque_No, Order_Type_No, Paid_Value, Change_Value,SupplierInvoiceNumber,Note,Pu
                         End If
                     End If
                 End If
-                ' Statuses 1, 4, 6 and 7 recompute cost before posting stock. Statuses 3 and 5
-                ' post stock without recomputing. Status 2 changes no stock.
+                ' Statuses 1, 4, 6 and 7 recompute cost before adding stock. Statuses 3 and 5
+                ' take stock out without recomputing. Status 2 changes no stock.
                 If Purchase_Status_No = 1 Or Purchase_Status_No = 4 Or Purchase_Status_No = 6 Or Purchase_Status_No = 7 Then
                     If dtInformation.Rows(RowIndex)("SalePrice") <> dtInformation.Rows(RowIndex)("P_cost") Then
                         oldPrice = Math.Abs(P_Cost)
@@ -212,17 +213,14 @@ Cheque_No, Order_Type_No, Paid_Value, Change_Value,SupplierInvoiceNumber,Note,Pu
                     End If
                     ' Stock moves by quantity plus bonus minus OldQty, so an edited invoice posts
                     ' only the difference. For example, OldQty 10 with a new quantity of 12 and 1
-                    ' bonus adds 3.
-                    If ChangeProductInformationOnOpenConniction((quantity + Bouns) - oldQaunt, oldPrice, Barcod, Store_No, cn, SalePriceWithTax, Branch_No, CS, PV_StoreNo, 1, PriceWithTax, Purchase_No, Company_No) = False Then
-                        Throw New Exception("Save Failed")
-                    End If
+                    ' bonus adds 3. The stock and its cost are posted to Products for the sales store,
+                    ' else to MultiStoreQuantity, inside the invoice's transaction; a failure throws.
+                    IncreaseQuantityOfProductAllGrid((quantity + Bouns) - oldQaunt, oldPrice, Barcod, Store_No, cn, SalePriceWithTax, Company_No, Branch_No)
                 ElseIf Purchase_Status_No = 3 Or Purchase_Status_No = 5 Then
 
                     ' oldPrice and PriceWithTax are not recomputed for statuses 3 and 5. They hold
-                    ' the last values set in this loop, or 0 on the first row.
-                    If ChangeProductInformationOnOpenConniction((quantity + Bouns) - oldQaunt, oldPrice, Barcod, Store_No, cn, SalePriceWithTax, Branch_No, CS, PV_StoreNo, 1, PriceWithTax, Purchase_No, Company_No) = False Then
-                        Throw New Exception("Save Failed")
-                    End If
+                    ' the last values set in this loop, or 0 on the first row. These take the stock out.
+                    ReducingQuantityOfProduct((quantity + Bouns) - oldQaunt, oldPrice, Barcod, Store_No, cn, SalePriceWithTax, Company_No, Branch_No)
                 ElseIf Purchase_Status_No = 2 Then
 
                 End If
