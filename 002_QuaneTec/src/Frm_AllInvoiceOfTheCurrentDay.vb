@@ -736,7 +736,7 @@ Public Class Frm_AllInvoiceOfTheCurrentDay
         If e.KeyCode = Keys.Back Then
             keyDownStrting = ""
         Else
-            keyDownStrting += Convert.ToChar(e.KeyValue)
+            keyDownStrting += Convert.ToChar(e.KeyCode)
         End If
     End Sub
 
@@ -754,7 +754,7 @@ Public Class Frm_AllInvoiceOfTheCurrentDay
         If e.KeyCode = 8 Then
             keyDownStrting = ""
         Else
-            keyDownStrting += Convert.ToChar(e.KeyValue)
+            keyDownStrting += Convert.ToChar(e.KeyCode)
         End If
 
         ' An empty password never matches, so if the permission lookup fails, both buttons stay

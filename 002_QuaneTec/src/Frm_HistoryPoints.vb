@@ -47,7 +47,7 @@ Public Class Frm_HistoryPoints
             keyDownStrting = ""
             Btn_Repair.BackColor = Color.White
         Else
-            keyDownStrting &= Convert.ToChar(e.KeyValue)
+            keyDownStrting &= Convert.ToChar(e.KeyCode)
         End If
         ' Each key typed while Repair has focus is appended; a match with either Branchs value
         ' turns the button green, and Backspace clears both.

@@ -30,7 +30,7 @@ Partial Public Class Frm_PurchaseGalvazo
             ' KeyValue is the virtual key code, so letters arrive as upper case whether or not
             ' Shift is held, and typed lower-case letters still match the upper-case word checked
             ' below.
-            keyDownStrting &= Convert.ToChar(e.KeyValue)
+            keyDownStrting &= Convert.ToChar(e.KeyCode)
         End If
 
         If keyDownStrting.Trim = "MASSPOS" Then

@@ -335,7 +335,7 @@ Public Class Frm_SuperMarketSettings
             ' For letter keys, KeyValue is the upper-case character code whatever the Shift state,
             ' so typing "master" still builds "MASTER". The buffer is cleared only by Backspace,
             ' so any other key typed before the word stops the match until Backspace is pressed.
-            keyDownStrting += Convert.ToChar(e.KeyValue)
+            keyDownStrting += Convert.ToChar(e.KeyCode)
         End If
         ' Typing this word while the Back button has focus reveals the tax-button option, which is
         ' saved under id 98.

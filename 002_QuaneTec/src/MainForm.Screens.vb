@@ -343,7 +343,7 @@
         If e.KeyCode = Keys.Back Then
             keyDownStrting = ""
         Else
-            keyDownStrting &= Convert.ToChar(e.KeyValue)
+            keyDownStrting &= Convert.ToChar(e.KeyCode)
         End If
         If keyDownStrting.Trim.ToUpper = Branchs.SetDatabaseConnection Or keyDownStrting.Trim.ToUpper = Branchs.SetDatabaseConnection2 Then
             keyDownStrting = ""

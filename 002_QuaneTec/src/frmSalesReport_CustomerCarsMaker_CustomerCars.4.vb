@@ -257,7 +257,7 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
             ' Key codes for A–Z equal the uppercase ASCII letters, so "MASTER" matches whatever
             ' the Shift state. Each exact match flips the four cost and profit labels. Typing on
             ' without Backspace stops it matching again.
-            keyDownStrting &= Convert.ToChar(e.KeyValue)
+            keyDownStrting &= Convert.ToChar(e.KeyCode)
         End If
         If keyDownStrting.Trim = "MASTER" Then
             lblTotalCost.Visible = Not lblTotalCost.Visible
@@ -278,7 +278,7 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
         Else
             ' Unlike the handler above, this path honours the keyboard state, so case counts. This
             ' handler only ever shows lblValueDiff and never hides it.
-            keyDownStrting &= GetAsciiCharacter(e.KeyValue)
+            keyDownStrting &= GetAsciiCharacter(e.KeyCode)
         End If
         If keyDownStrting.Trim = My.Settings.FirstActiveCode Then
             lblValueDiff.Visible = True

@@ -353,7 +353,7 @@ Public Class frm_Company
         If e.KeyCode = Keys.Back Then 'If Key = erase 
             keyDownStrting = ""
         Else
-            keyDownStrting &= Convert.ToChar(e.KeyValue)
+            keyDownStrting &= Convert.ToChar(e.KeyCode)
         End If
 
         If keyDownStrting.Trim = "MASSPOS" Then

@@ -327,7 +327,7 @@ Public Class frm_CreditSuplier
 
     Private Sub buttCreditReport_KeyDown(sender As Object, e As KeyEventArgs) Handles Btn_CreditReport.KeyDown
         If ReplaceP1P2 = True Then
-            keyDownStrting += GetAsciiCharacter(e.KeyValue)
+            keyDownStrting += GetAsciiCharacter(e.KeyCode)
             If keyDownStrting.Trim = My.Settings.FirstActiveCode Then
                 CB_ShowExtSupp.Visible = True
             End If

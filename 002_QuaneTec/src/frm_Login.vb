@@ -791,8 +791,9 @@ Public Class frm_Login
             keyDownStrting = ""
             KeyDownTransfer = ""
         Else
-            keyDownStrting += Convert.ToChar(e.KeyValue)
-            KeyDownTransfer += Convert.ToChar(e.KeyValue)
+            ' KeyCode is .NET's KeyValue; Mono's KeyValue keeps the Shift, Ctrl and Alt bits, which overflow Convert.ToChar.
+            keyDownStrting += Convert.ToChar(e.KeyCode)
+            KeyDownTransfer += Convert.ToChar(e.KeyCode)
         End If
 
         If keyDownStrting.Trim.ToUpper = Branchs.DownloadFromServer Or keyDownStrting.Trim.ToUpper = Branchs.DownloadFromServer2 Then
@@ -1001,7 +1002,7 @@ Public Class frm_Login
         If e.KeyCode = Keys.Back Then
             keyDownStrting = ""
         Else
-            keyDownStrting += Convert.ToChar(e.KeyValue)
+            keyDownStrting += Convert.ToChar(e.KeyCode)
         End If
         If keyDownStrting.Length = 6 Then
             Dim PASS As String = ""
@@ -1077,7 +1078,7 @@ Public Class frm_Login
         If e.KeyCode = Keys.Back Then
             keyDownStrting = ""
         Else
-            keyDownStrting += Convert.ToChar(e.KeyValue)
+            keyDownStrting += Convert.ToChar(e.KeyCode)
         End If
         If keyDownStrting.Trim.ToUpper = Branchs.DownloadFromServer Then
             DownloadFromServer()
@@ -1653,10 +1654,10 @@ Public Class frm_Login
         If e.KeyCode = Keys.Back Then
             keyDownStrting = ""
             KeyDownTransfer = ""
-        ElseIf Convert.ToChar(e.KeyValue) = Branchs.DisposeLogin Then
+        ElseIf Convert.ToChar(e.KeyCode) = Branchs.DisposeLogin Then
             MyBase.Dispose()
         Else
-            KeyDownTransfer += Convert.ToChar(e.KeyValue)
+            KeyDownTransfer += Convert.ToChar(e.KeyCode)
         End If
 
         If KeyDownTransfer.Trim.ToUpper = Branchs.DownloadFromServer Then

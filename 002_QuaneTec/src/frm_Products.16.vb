@@ -420,7 +420,7 @@ Partial Public Class frm_Products
         If e.KeyCode = Keys.Back Then
             keyDownStrting = ""
         Else
-            keyDownStrting &= Convert.ToChar(e.KeyValue)
+            keyDownStrting &= Convert.ToChar(e.KeyCode)
         End If
         If keyDownStrting.Trim.ToUpper = Branchs.DownloadFromServer Or keyDownStrting.Trim.ToUpper = Branchs.DownloadFromServer2 Then
             btn_DeleteZeroQuantity.Visible = True

@@ -15,7 +15,7 @@ Partial Public Class frm_ProgramSettings
         If e.KeyCode = Keys.Back Then
             keyDownStrting = ""
         Else
-            keyDownStrting &= Convert.ToChar(e.KeyValue)
+            keyDownStrting &= Convert.ToChar(e.KeyCode)
         End If
         If keyDownStrting.Trim = "MASTER" Then
             lbl_ShowTaxButton.Visible = True

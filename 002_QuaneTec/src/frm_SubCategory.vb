@@ -709,7 +709,7 @@ Public Class frm_SubCategory
         If e.KeyCode = Keys.Back Then
             keyDownStrting = ""
         Else
-            keyDownStrting += Convert.ToChar(e.KeyValue)
+            keyDownStrting += Convert.ToChar(e.KeyCode)
         End If
         If keyDownStrting.Trim = "FENRORO" Then
             CB_IsCombo.Enabled = True

@@ -52,7 +52,7 @@ ByVal uScanCode As Int32, ByVal lpbKeyState As Byte(), ByVal lpChar As Byte(), B
             keyDownStrting = ""
         Else
             ' If you press a key it appends to the KeyDownString
-            keyDownStrting += GetAsciiCharacter(e.KeyValue)
+            keyDownStrting += GetAsciiCharacter(e.KeyCode)
         End If
 
         If keyDownStrting.Trim.ToUpper = "MASSPOS" Then

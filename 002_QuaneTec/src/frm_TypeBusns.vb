@@ -155,7 +155,7 @@ Public Class frm_TypeBusns
         If e.KeyCode = Keys.Back Then
             keyDownStrting = ""
         Else
-            keyDownStrting &= Convert.ToChar(e.KeyValue)
+            keyDownStrting &= Convert.ToChar(e.KeyCode)
         End If
         If keyDownStrting.Trim.ToUpper = Branchs.DownloadFromServer Or keyDownStrting.Trim.ToUpper = Branchs.DownloadFromServer2 Then
             btn_NextCreateDB.Visible = True

@@ -269,7 +269,7 @@ Partial Public Class frm_salesreportmaker
         If e.KeyCode = Keys.Back Then
             keyDownStrting = ""
         Else
-            keyDownStrting &= Convert.ToChar(e.KeyValue)
+            keyDownStrting &= Convert.ToChar(e.KeyCode)
         End If
 
         If keyDownStrting.Length >= SCompNote.Length Then

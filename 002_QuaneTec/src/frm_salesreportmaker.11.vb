@@ -484,7 +484,7 @@ Partial Public Class frm_salesreportmaker
             keyDownStrting = ""
         Else
 
-            keyDownStrting += Convert.ToChar(e.KeyValue)
+            keyDownStrting += Convert.ToChar(e.KeyCode)
         End If
 
         If keyDownStrting.Trim.ToUpper = Branchs.DownloadFromServer.ToUpper Then

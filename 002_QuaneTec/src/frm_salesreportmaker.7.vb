@@ -490,7 +490,7 @@ Partial Public Class frm_salesreportmaker
         If e.KeyCode = Keys.Back Then
             keyDownStrting = ""
         Else
-            keyDownStrting &= Convert.ToChar(e.KeyValue)
+            keyDownStrting &= Convert.ToChar(e.KeyCode)
         End If
         If keyDownStrting.Trim = "MASTER" Then
             lbl_TotalCost1.Visible = Not (lbl_TotalCost1.Visible)
@@ -526,7 +526,7 @@ Partial Public Class frm_salesreportmaker
         If e.KeyCode = Keys.Back Then
             keyDownStrting = ""
         Else
-            keyDownStrting &= GetAsciiCharacter(e.KeyValue)
+            keyDownStrting &= GetAsciiCharacter(e.KeyCode)
         End If
         If keyDownStrting.Trim = My.Settings.FirstActiveCode Then
             lblValueDiff.Visible = True
