@@ -18,10 +18,12 @@ Public Class QuaneTecSettingsUserTests
         User._BranchID = 1
     End Sub
 
-    ' A cashier made on the user card and saved there passes the login's check with the password
-    ' typed on the card (stored encrypted, as the login looks it up).
+    ' A cashier made on the user card and saved there, then chosen on the card, shows his group,
+    ' language, password and rights; an Update that changes only his name keeps them, and he passes
+    ' the login's check with the password typed on the card (stored encrypted, as the login looks
+    ' it up).
     <Fact>
-    Public Sub CashierSavedOnTheUserCardLogsIn()
+    Public Sub CashierSavedAndRenamedOnTheUserCardKeepsHisRightsAndLogsIn()
         Dim id As Integer
         OnSta(Sub()
                   QuaneTec.My.MySettings.Default.UserId = 1
@@ -32,16 +34,28 @@ Public Class QuaneTecSettingsUserTests
                       card.txtUserName.Text = "cashier" & id
                       card.txtFullName.Text = "Cashier " & id
                       card.cmbUserType.SelectedValue = 2
+                      card.cmbLang.SelectedValue = 2
+                      card.CB_AllowOpenCash.Checked = True
                       card.txtPassword.Text = "4711"
                       card.txtConfirmPW.Text = "4711"
+                      WhenOpen(Of frm_Msg)(Sub(m) m.Close())
+                      card.btn_StripSave.PerformClick()
+                      card.TreeUser.SelectedNode = card.TreeUser.Nodes.Cast(Of TreeNode)().SelectMany(Function(g) g.Nodes.Cast(Of TreeNode)()).First(Function(n) CInt(n.Tag) = id)
+                      Assert.Equal({2, 2}, {CInt(card.cmbUserType.SelectedValue), CInt(card.cmbLang.SelectedValue)})
+                      Assert.Equal("4711", card.txtPassword.Text)
+                      Assert.True(card.CB_AllowOpenCash.Checked)
+                      card.btn_StripUpdate.PerformClick()
+                      card.txtFullName.Text = "Renamed " & id
                       WhenOpen(Of frm_Msg)(Sub(m) m.Close())
                       card.btn_StripSave.PerformClick()
                   End Using
               End Sub)
         Dim login = User.GetUserInformations_ByIDAndPassword(id, POSDataAccess.SharedModule.Encrypt("4711"), 1, 1).Tables(0)
         Assert.Equal(1, login.Rows.Count)
+        Assert.Equal("Renamed " & id, login.Rows(0)("User_Full_Name"))
         Assert.Equal(1, CInt(login.Rows(0)("User_Status")))
-        Assert.Equal(2, CInt(login.Rows(0)("User_Group_No")))
+        Assert.Equal({2, 2}, {CInt(login.Rows(0)("User_Group_No")), CInt(login.Rows(0)("Language_ID"))})
+        Assert.True(CBool(login.Rows(0)("AllowOpenCash")))
         Assert.Equal(0, User.GetUserInformations_ByIDAndPassword(id, "4711", 1, 1).Tables(0).Rows.Count)
     End Sub
 

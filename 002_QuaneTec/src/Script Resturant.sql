@@ -2742,9 +2742,10 @@ INSERT INTO OrderType (No, ADesc, EDesc) VALUES (1, N'سفري', N'Takeaway'), (
 -- (the delivery report) and 6 the company's managers (signed in at every branch).
 INSERT INTO UserGroups (UserGroup_ID, UserGroup_ADesc, UserGroup_EDesc, CompID, BranchID) VALUES (1, N'مدير', N'Admin', 1, 1), (2, N'كاشير', N'Cashier', 1, 1),
  (5, N'سائق', N'Driver', 1, 1), (6, N'مدير الشركة', N'Company manager', 1, 1);
+-- The first user's dates are days: the user card's date boxes take none later than today.
 INSERT INTO Users (Users_ID, User_Login_Name, User_Full_Name, User_Pw, User_Group_No, User_Status, Language_ID, Phone_No, Email_Address, Address,
     User_Birthdate, Hired_Date, img_Path, EndShift, CompID, BranchID)
-VALUES (1, N'admin', N'Admin', N'1', 1, 1, 1, N'', N'', N'', GETDATE(), GETDATE(), N'', 0, 1, 1);
+VALUES (1, N'admin', N'Admin', N'1', 1, 1, 1, N'', N'', N'', CAST(GETDATE() AS date), CAST(GETDATE() AS date), N'', 0, 1, 1);
 INSERT INTO UserPremissions (User_ID, CompID, BranchID, AllowOpenCash, AllowStaffOperation, AllowSampleOperation, AllowReturnProductOperation,
     AllowWastedOperation, AllowDiscounOperation, AllowPrintInvoice, AllowPremissionsEdit, AllowPremissionDelete, AllowPremissionAdd,
     AllowReceiptVouchaers, AllowAddNewItem, AllowPrintProforma, AllowChangePrice, AllowEDitPriceCustomer, AllowChangeSalePrice, ChangeTotal,

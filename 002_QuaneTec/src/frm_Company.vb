@@ -197,14 +197,14 @@ Public Class frm_Company
         txtWebSite.Clear()
         txtEMail.Clear()
         txtTaxNo.Clear()
-        txtTaxDate.Text = DateTime.Now
-        txtStartDate.Text = DateTime.Now
+        txtTaxDate.Value = DateTime.Now
+        txtStartDate.Value = DateTime.Now
         txtHeader.Clear()
         txtFooter.Clear()
         imgCompay.Image = Nothing
         ' Service resets to 0, and the maintenance date to one year from today.
         txtServicePer.Text = 0
-        txtMantinanceDate.Text = DateTime.Now.AddYears(1)
+        txtMantinanceDate.Value = DateTime.Now.AddYears(1)
         txtCompNote.Clear()
         txtBranchNote.Clear()
 

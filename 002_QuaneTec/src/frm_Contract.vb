@@ -502,8 +502,8 @@ Public Class frm_Contract
         Dim TotalPrice As Decimal
         Dim ds As DataSet = POSBuissnes.Contract.GetCustomerInformations_ByID(Val(txtCustNo.Text))
         If ds.Tables(0).Rows.Count > 0 Then
-            DTP_StartContract.Text = ds.Tables(0).Rows(0).Item("StartDate")
-            DTP_EndContract.Text = ds.Tables(0).Rows(0).Item("EndDate")
+            DTP_StartContract.Value = ds.Tables(0).Rows(0).Item("StartDate")
+            DTP_EndContract.Value = ds.Tables(0).Rows(0).Item("EndDate")
             ' Fields are read by column position 1 to 21. The order returned by
             ' GetCustomerInformations_ByID must match these indexes.
             cmbCustGrp.SelectedValue = ds.Tables(0).Rows(0).Item(1).ToString
@@ -534,7 +534,7 @@ Public Class frm_Contract
             Else
                 CB_CustDefine.Checked = False
             End If
-            Dp_register.Text = CStr(ds.Tables(0).Rows(0).Item(21))
+            Dp_register.Value = CStr(ds.Tables(0).Rows(0).Item(21))
             Dim gift As DataSet = POSBuissnes.Contract.GetCustomerGift_ByID(Val(txtCustNo.Text))
             GV_DataGridGift.DataSource = gift.Tables(0)
             Dim CustGift As DataSet = POSBuissnes.Contract.CustomerGiftTabel_ByID(Val(txtCustNo.Text))

@@ -362,7 +362,7 @@ Public Class frm_InvoiceCustomer
             Else
                 CheckBox1.Checked = False
             End If
-            Me.Dp_register.Text = RS.Tables(0).Rows(0).Item(21)
+            Me.Dp_register.Value = RS.Tables(0).Rows(0).Item(21)
 
         Else
             ' Leaves txtCustNo as typed, so a new number stays in place while the other fields

@@ -325,8 +325,8 @@ Public Class frm_Rental
                 txt_TotalP.Text = DG_Payment.Rows(0).Cells("P_Total").Value
                 ComboBox1.SelectedIndex = DG_Payment.Rows(0).Cells("P_type").Value
                 ComboBox2.SelectedIndex = DG_Payment.Rows.Count - 1
-                DateTimePicker1.Text = DG_Payment.Rows(0).Cells("P_Date").Value
-                DateTimePicker3.Text = DG_Payment.Rows(DG_Payment.Rows.Count - 1).Cells("P_Date").Value
+                DateTimePicker1.Value = DG_Payment.Rows(0).Cells("P_Date").Value
+                DateTimePicker3.Value = DG_Payment.Rows(DG_Payment.Rows.Count - 1).Cells("P_Date").Value
 
                 Label12.Text = 0
                 Label13.Text = 0
@@ -378,7 +378,7 @@ Public Class frm_Rental
 
             ElseIf DG_Payment.Rows.Count = 0 Then
                 ' With no stored schedule, the dates default to today and to one year from today.
-                DateTimePicker1.Text = DateTime.Now
+                DateTimePicker1.Value = DateTime.Now
                 Dim TMP As DateTime = DateTime.Now
                 TMP = DateAdd(Interval:=DateInterval.Year, Number:=1, DateValue:=CDate(TMP.ToString))
                 Dim _StartDate As Date = CDate(TMP.ToString("dd/MM/yyyy"))
@@ -466,8 +466,8 @@ Public Class frm_Rental
             txt_TotalP.Text = DG_Payment.Rows(0).Cells("P_Total").Value
             ComboBox1.SelectedIndex = DG_Payment.Rows(0).Cells("P_type").Value
             ComboBox2.SelectedIndex = DG_Payment.Rows.Count - 1
-            DateTimePicker1.Text = DG_Payment.Rows(0).Cells("P_Date").Value
-            DateTimePicker3.Text = DG_Payment.Rows(DG_Payment.Rows.Count - 1).Cells("P_Date").Value
+            DateTimePicker1.Value = DG_Payment.Rows(0).Cells("P_Date").Value
+            DateTimePicker3.Value = DG_Payment.Rows(DG_Payment.Rows.Count - 1).Cells("P_Date").Value
 
             Label12.Text = 0
             Label13.Text = 0

@@ -152,15 +152,17 @@ Partial Public Class frm_User
             txtFullName.Text = ds.Tables(0).Rows(0).Item("User_Full_Name").ToString()
             ' This keeps the login name exactly as loaded, before any edit in the form.
             oldName = txtUserName.Text
-            cmbUserType.SelectedValue = ds.Tables(0).Rows(0).Item("User_Group_No").ToString()
-            cmbLang.SelectedValue = ds.Tables(0).Rows(0).Item("Language_ID").ToString()
+            ' The stored numbers, not their texts: Mono's SelectedValue finds only an equal value, where .NET converts the text.
+            cmbUserType.SelectedValue = ds.Tables(0).Rows(0).Item("User_Group_No")
+            cmbLang.SelectedValue = ds.Tables(0).Rows(0).Item("Language_ID")
             ' The stored EndShift must be 0 or 1, the indexes of the two entries added in Load
             ' (same day, next day). Any other number throws, and so does a null or empty value,
             ' because the empty text cannot convert to Integer.
             cmbEndShift.SelectedIndex = CType(ds.Tables(0).Rows(0).Item("EndShift").ToString(), Integer)
             tbPhoneNo.Text = ds.Tables(0).Rows(0).Item("Phone_No").ToString()
-            txtHireDate.Text = ds.Tables(0).Rows(0).Item("Hired_Date").ToString()
-            txtBirthDate.Text = ds.Tables(0).Rows(0).Item("User_Birthdate").ToString()
+            ' Value takes the date text as .NET's Text does; Mono's Text takes only the picker's own format.
+            txtHireDate.Value = ds.Tables(0).Rows(0).Item("Hired_Date").ToString()
+            txtBirthDate.Value = ds.Tables(0).Rows(0).Item("User_Birthdate").ToString()
 
             tbEmail.Text = ds.Tables(0).Rows(0).Item("Email_Address").ToString()
             tbAddress.Text = ds.Tables(0).Rows(0).Item("Address").ToString()
