@@ -5,7 +5,10 @@ Imports QuaneTec
 ' The main window's menu items and keys that open the program's screens.
 <Collection("WizardDatabase")>
 Public Class QuaneTecMainMenuTests
+    Private ReadOnly db As WizardDatabase
+
     Public Sub New(db As WizardDatabase)
+        Me.db = db
         Directory.SetCurrentDirectory(db.Folder)
         File.WriteAllText("pos.txt", "1")
         PrintCrystalReport.r_CompID = 1
@@ -44,21 +47,32 @@ Public Class QuaneTecMainMenuTests
                       End Sub)
     End Sub
 
-    ' The connection code typed on the main window opens the database connection window.
+    ' The connection code typed on the main window, after Shift, Ctrl and Alt alone and with Shift
+    ' held, opens the connection window; it saves the server and the database in a new folder's
+    ' CS.txt, and the program there lists that database's users.
     <Fact>
-    Public Sub TypedConnectionCodeOpensTheConnectionWindow()
-        Screens.OnSta(Sub()
-                          Using main As New MainForm("")
-                              Dim opened = False
-                              Screens.WhenOpen(Of frm_SetDatabaseConnection)(Sub(f)
-                                                                                 opened = True
-                                                                                 f.Close()
-                                                                             End Sub)
-                              For Each ch In "X" & vbBack & Branchs.SetDatabaseConnection
-                                  Screens.CallPrivate(main, "MainForm_KeyDown", main.btnInvoice, New KeyEventArgs(If(ch = vbBack, Keys.Back, CType(AscW(ch), Keys))))
-                              Next
-                              Assert.True(opened)
-                          End Using
-                      End Sub)
+    Public Sub TypedConnectionCodeOpensTheConnectionWindowThatSavesTheDatabase()
+        Dim folder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))).FullName
+        Try
+            Screens.OnSta(Sub()
+                              Using main As New MainForm("")
+                                  Screens.WhenOpen(Of frm_SetDatabaseConnection)(Sub(f)
+                                                                                     Directory.SetCurrentDirectory(folder)
+                                                                                     f.txtServerName.Text = db.Server
+                                                                                     f.txtServerPassword.Text = "pos"
+                                                                                     f.txtDBName.Text = db.Name
+                                                                                     Screens.WhenOpen(Of frm_Msg)(Sub(m) m.Close())
+                                                                                     f.btn_Save.PerformClick()
+                                                                                 End Sub)
+                                  For Each k In {Keys.ShiftKey Or Keys.Shift, Keys.ControlKey Or Keys.Control, Keys.Menu Or Keys.Alt, Keys.Back Or Keys.Shift}.Concat(Branchs.SetDatabaseConnection.Select(Function(ch) CType(AscW(ch), Keys) Or Keys.Shift))
+                                      Screens.CallPrivate(main, "MainForm_KeyDown", main.btnInvoice, New KeyEventArgs(k))
+                                  Next
+                              End Using
+                          End Sub)
+            Directory.SetCurrentDirectory(folder)
+            Assert.Equal("admin", POSDataAccess.UserData.SelectAll_UserInformations(1, 1).Tables(0).Rows(0)("User_Login_Name"))
+        Finally
+            Directory.SetCurrentDirectory(db.Folder)
+        End Try
     End Sub
 End Class

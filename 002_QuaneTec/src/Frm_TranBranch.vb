@@ -54,7 +54,7 @@ Public Class Frm_TranBranch
             dtCommpBracnh = Branchs.GetBranchsInformationsToTransferPoint2(CInt(cmbAllStores.SelectedValue), variables.CompID)
         Catch ex As Exception : Exit Sub : End Try
         For i As Integer = 0 To dtCommpBracnh.Rows.Count - 1
-            Cs = "Data Source=" & dtCommpBracnh.Rows(i)("InstanceName").ToString & ";User Id=sa;Password=" & dtCommpBracnh.Rows(i)("Password").ToString & ";Asynchronous Processing=true;Connect Timeout=45;Initial Catalog=" & dtCommpBracnh.Rows(i)("DataBaseName").ToString & ";"
+            Cs = "Data Source=" & dtCommpBracnh.Rows(i)("InstanceName").ToString & ";User Id=sa;Password=" & dtCommpBracnh.Rows(i)("Password").ToString & ";Connect Timeout=45;Initial Catalog=" & dtCommpBracnh.Rows(i)("DataBaseName").ToString & ";"
         Next
         For g1 As Integer = 0 To GV_QtyStoreandInvoice.Rows.Count - 1
             ' CStr turns an empty cell's Nothing into an empty string, so unfilled rows are not

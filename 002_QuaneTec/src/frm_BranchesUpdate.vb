@@ -40,7 +40,7 @@ Public Class frm_BranchesUpdate
                     ' The grid cell holds the full connection string that is later passed to the
                     ' test and copied as is. It uses the sa login, the branch's stored password,
                     ' InstanceName as Data Source and DataBaseName as Initial Catalog.
-                    GV_TransferVouchers.Rows(GV_TransferVouchers.Rows.Count - 1).Cells("CS").Value = "Data Source=" + DtBranchsInformations.Rows(index)("InstanceName").ToString + ";User Id=sa;" + "Password=" + DtBranchsInformations.Rows(index)("Password").ToString + ";Asynchronous Processing=true;Connect Timeout=45;Initial Catalog=" + DtBranchsInformations.Rows(index)("DataBaseName").ToString + ";"
+                    GV_TransferVouchers.Rows(GV_TransferVouchers.Rows.Count - 1).Cells("CS").Value = "Data Source=" + DtBranchsInformations.Rows(index)("InstanceName").ToString + ";User Id=sa;" + "Password=" + DtBranchsInformations.Rows(index)("Password").ToString + ";Connect Timeout=45;Initial Catalog=" + DtBranchsInformations.Rows(index)("DataBaseName").ToString + ";"
                     GV_TransferVouchers.Rows(GV_TransferVouchers.Rows.Count - 1).Cells("Col_BranchNo").Value = DtBranchsInformations.Rows(index)("BranchNo").ToString
                     GV_TransferVouchers.Rows(GV_TransferVouchers.Rows.Count - 1).Cells("Col_DbName").Value = DtBranchsInformations.Rows(index)("DataBaseName").ToString
                     GV_TransferVouchers.Rows(GV_TransferVouchers.Rows.Count - 1).Cells("Col_InstanceName").Value = DtBranchsInformations.Rows(index)("InstanceName").ToString

@@ -60,7 +60,7 @@ Public Class frm_CashInBranches
                         ' can't be reached.
                         GV_CashInBranch.Rows(GV_CashInBranch.Rows.Count - 1).Cells("CS").Value =
                              "Data Source=" + dto.Rows(i).Item("InstanceName").ToString + ";User Id=sa;Password=" + dto.Rows(i).Item("Password").ToString +
-                          ";Asynchronous Processing=true;Connect Timeout=5;Initial Catalog=" + dto.Rows(i).Item("DataBaseName").ToString + ";"
+                          ";Connect Timeout=5;Initial Catalog=" + dto.Rows(i).Item("DataBaseName").ToString + ";"
                     Catch ex As Exception
 
                     End Try

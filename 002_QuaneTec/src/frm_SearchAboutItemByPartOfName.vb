@@ -350,12 +350,12 @@ Public Class frm_SearchAboutItemByPartOfName
                         ' The connection test and query run once per result row for every branch,
                         ' not once per branch. With Connect Timeout=45, each unreachable branch
                         ' can add that wait for every row.
-                        If POSBuissnes.TestConniction.TestSqlBranchConn("Data Source=" & dt.Rows(b)("InstanceName").ToString & ";User Id=sa;Password=" & dt.Rows(b)("Password").ToString & ";Asynchronous Processing=true;Connect Timeout=45;Initial Catalog=" & dt.Rows(b)("DataBaseName").ToString & ";") = True Then
+                        If POSBuissnes.TestConniction.TestSqlBranchConn("Data Source=" & dt.Rows(b)("InstanceName").ToString & ";User Id=sa;Password=" & dt.Rows(b)("Password").ToString & ";Connect Timeout=45;Initial Catalog=" & dt.Rows(b)("DataBaseName").ToString & ";") = True Then
 
                             ' The barcode's quotes are doubled for the SQL literal. Rows(0) throws
                             ' when the branch has no product with that ID, and nothing here
                             ' catches it.
-                            GV_ItemInformationByName.Rows(i).Cells(dt.Rows(b)("BranchNameAr").ToString).Value = POSBuissnes.Branchs.DoQueryInBranch("Data Source=" & dt.Rows(b)("InstanceName").ToString & ";User Id=sa;Password=" & dt.Rows(b)("Password").ToString & ";Asynchronous Processing=true;Connect Timeout=45;Initial Catalog=" & dt.Rows(b)("DataBaseName").ToString & ";", "SELECT Isnull(Col_CurrentQnty,0) AS Col_CurrentQnty FROM Products WHERE (P_ID = '" & Convert.ToString(GV_ItemInformationByName.Rows(i).Cells("Col_Barcode").Value).Replace("'", "''") & "') ").Rows(0)("Col_CurrentQnty").ToString()
+                            GV_ItemInformationByName.Rows(i).Cells(dt.Rows(b)("BranchNameAr").ToString).Value = POSBuissnes.Branchs.DoQueryInBranch("Data Source=" & dt.Rows(b)("InstanceName").ToString & ";User Id=sa;Password=" & dt.Rows(b)("Password").ToString & ";Connect Timeout=45;Initial Catalog=" & dt.Rows(b)("DataBaseName").ToString & ";", "SELECT Isnull(Col_CurrentQnty,0) AS Col_CurrentQnty FROM Products WHERE (P_ID = '" & Convert.ToString(GV_ItemInformationByName.Rows(i).Cells("Col_Barcode").Value).Replace("'", "''") & "') ").Rows(0)("Col_CurrentQnty").ToString()
                         Else
                             If InterfaceLanguage = InterfaceArabic Then
                                 GV_ItemInformationByName.Rows(i).Cells(dt.Rows(b)("BranchNameAr").ToString).Value = "لم يتم الاتصال مع الفرع"

@@ -17,7 +17,7 @@ Public Class frm_SetDatabaseConnection
 
     Private Sub btn_Save_Click(sender As Object, e As EventArgs) Handles btn_Save.Click
         If txtServerName.Text.Trim = "" Or txtDBName.Text.Trim = "" Then Exit Sub
-        Dim myCs = "Data Source=" & txtServerName.Text.Trim & ";User Id=sa;Password=" & txtServerPassword.Text & ";Asynchronous Processing=true;Connect Timeout=45;Initial Catalog=" & txtDBName.Text.Trim & ";"
+        Dim myCs = "Data Source=" & txtServerName.Text.Trim & ";User Id=sa;Password=" & txtServerPassword.Text & ";Connect Timeout=45;Initial Catalog=" & txtDBName.Text.Trim & ";"
         File.WriteAllText(Directory.GetCurrentDirectory() & "\CS.txt", POSBuissnes.CSModule.EncrptMyCs(myCs))
         My.Settings.dbName = txtDBName.Text.Trim
         My.Settings.Save()

@@ -406,7 +406,7 @@ Public Class frm_points
         Else
             ' Connects to master so the list covers every database on the chosen instance. A slow
             ' server can take up to 45 seconds here.
-            ConnectionString = "Data Source=" & txtInstanceName.Text & ";" & "User Id=" & "sa" & ";" & "Password=" & "YOUR_SA_PASSWORD" & " ;Asynchronous Processing=true;Connect Timeout=45;Initial Catalog=master;"
+            ConnectionString = "Data Source=" & txtInstanceName.Text & ";" & "User Id=" & "sa" & ";" & "Password=" & "YOUR_SA_PASSWORD" & " ;Connect Timeout=45;Initial Catalog=master;"
         End If
 
 

@@ -1,7 +1,7 @@
 Imports POSBuissnes
 Imports System.Data.SqlClient
 Public Class BranchsData
-    Public Shared ServerConectionString As String = "Data Source=203.0.113.83 ;User Id=sa;Password=YOUR_PASSWORD_HERE;Asynchronous Processing=true;Connect Timeout=45;Initial Catalog=reef;"
+    Public Shared ServerConectionString As String = "Data Source=203.0.113.83 ;User Id=sa;Password=YOUR_PASSWORD_HERE;Connect Timeout=45;Initial Catalog=reef;"
 
 
     Public Shared Function AddBranchs(ByVal BranchNo As String, ByVal BranchNameAr As String, ByVal BranchNameEn As String, ByVal BranchType As Integer, ByVal PurchasesStore As Integer, ByVal SalesStore As Integer, ByVal AdmainPoint As Integer, ByVal AlterNativePoint As Integer, ByVal CompNote As String, ByVal BranchNote As String, ByVal IPAdress As String, ByVal DBName As String, ByVal Pass As String, ByVal CompID As Int16)

@@ -32,7 +32,8 @@ Public Class CheckConniction
         Select Case Cs
             ' A connection string in exactly this layout, with a blank Data Source and Initial
             ' Catalog, is refused without any attempt to connect. Any other text is tried.
-            Case "Data Source=;User Id=sa;Password=;Asynchronous Processing=true;Connect Timeout=45;Initial Catalog=;"
+            ' The branch screens build it without Asynchronous Processing, which .NET ignores and Mono's SqlClient refuses.
+            Case "Data Source=;User Id=sa;Password=;Connect Timeout=45;Initial Catalog=;"
                 Return False
             Case Else
 
