@@ -164,6 +164,9 @@ Partial Public Class MainForm
         ' This sits outside the Try, so it applies even when expenses.png is missing.
         btn_SettingPrograme.TextAlign = ContentAlignment.BottomCenter
         WindowState = FormWindowState.Normal
+        ' Mono alone: this change restacks the form's child windows in reverse, which lays the MDI area over
+        ' the buttons; bringing each to the front from the last keeps the designer's order.
+        For i = 1 To Controls.Count : Controls(Controls.Count - 1).BringToFront() : Next
         btnInvoice.Focus()
     End Sub
     ''' <summary>

@@ -69,6 +69,11 @@
         If gv_data.Visible Then gv_data.BringToFront()
     End Sub
 
+    ''' <summary>A PictureBox draws no Text: the badge draws the alert count that Load and VisibleBtn give it.</summary>
+    Private Sub Btn_Alerts_Paint(sender As Object, e As PaintEventArgs) Handles Btn_Alerts.Paint
+        TextRenderer.DrawText(e.Graphics, Btn_Alerts.Text, Btn_Alerts.Font, Btn_Alerts.ClientRectangle, Color.White, TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter)
+    End Sub
+
     Private Sub Btn_Close_Click(sender As Object, e As EventArgs) Handles Btn_Close.Click
         Me.Close()
     End Sub
