@@ -60,4 +60,42 @@ Public Class QuaneTecFrontOfficeTests
         Assert.Equal(10.0, CDbl(db.Scalar("SELECT SUM(Qty * Sell_Price) FROM SlaveInv WHERE Ptoducts_Desc = N'Sage'")))
         Assert.Equal(8.0, CDbl(db.Scalar("SELECT P_Current_Qnty FROM Products WHERE P_Barcode = N'9201'")))
     End Sub
+
+    ' A new item (no stock, lowest stock 1) is scanned, its line clicked as the admin (who may give
+    ' samples) and paid in cash: the line keeps quantity 1 and the invoice, printed after the save
+    ' as the point's settings say (the wizard's "print invoice now"), reaches the spool with its line.
+    <Fact>
+    Public Sub NewItemSoldIsPrintedOnItsReceipt()
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_SubCat_No, P_Cat_No, P_Unit_No, P_Tax, P_Price1, P_Cost, P_Current_Qnty, P_Min_Qnty, P_IsActive, P_IsVisible, CompID, BranchID) VALUES (N'9471', N'9471', N'Mint tea', N'Mint tea', 1, 1, 1, 1, 3.25, 1, 0, 1, 1, 1, 1, 1)")
+        db.Scalar("UPDATE SettingsProgram SET Status = '1' WHERE ID IN (13, 132)")
+        Dim v(86) As Object, text As String = ""
+        POSBuissnes.User._CompID = 1
+        POSBuissnes.User._BranchID = 1
+        POSBuissnes.User.FillSettingsOfProgram(v(0), text, v(2), v(3), v(4), v(5), v(6), v(7), v(8), v(9), v(10), text, v(12), v(13), v(14), v(15), v(16), v(17), v(18), v(19),
+            v(20), v(21), v(22), v(23), v(24), v(25), v(26), v(27), v(28), v(29), v(30), v(31), v(32), v(33), v(34), v(35), v(36), v(37), v(38), v(39),
+            v(40), v(41), v(42), v(43), v(44), v(45), v(46), v(47), v(48), v(49), v(50), v(51), v(52), v(53), v(54), v(55), v(56), v(57), v(58), v(59),
+            v(60), v(61), v(62), v(63), v(64), v(65), v(66), v(67), v(68), v(69), v(70), v(71), v(72), v(73), v(74), v(75), v(76), v(77), v(78), v(79),
+            v(80), v(81), v(82), v(83), v(84), v(85), text)
+        Dim spool = NewSpool()
+        Screens.OnSta(Sub()
+                          Using frm As New frmFrontOffice
+                              frm.dtCashier = UserData.SelectUserInformations_ByIDAndPassword(1, "1", 1, 1).Tables(0)
+                              frm.Show()
+                              frm.tbBarCode.Text = "9471"
+                              frm.AddProductToGVByBarcode(False)
+                              Screens.CallPrivate(frm, "nformationOFOrdersGV_CellMouseClick", frm.nformationOFOrdersGV, New DataGridViewCellMouseEventArgs(1, 0, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
+                              Assert.Equal(1.0, CDbl(frm.nformationOFOrdersGV.Rows(0).Cells("Col_Qty").Value))
+                              Assert.Equal("3.250 JD", frm.lblSubTotal.Text)
+                              Screens.WhenOpen(Of frmPayment2)(Sub(p) Screens.Press(p, "BtnCash", "btnDone"))
+                              frm.btn_Total.PerformClick()
+                              Dim wait = Date.Now.AddSeconds(20)
+                              While Not Directory.Exists(spool) AndAlso Date.Now < wait
+                                  Application.DoEvents()
+                              End While
+                          End Using
+                      End Sub)
+        Dim receipt = File.ReadAllText(Directory.GetFiles(spool).Single())
+        Assert.Contains("Mint tea", receipt)
+        Assert.Contains("3.25", receipt)
+    End Sub
 End Class

@@ -2710,6 +2710,11 @@ BEGIN
 END
 -- The gift-voucher validity (114) and the return period (130) are day counts of 1 to 365.
 UPDATE SettingsProgram SET Status = N'1' WHERE ID IN (114, 130);
+-- Setting 45's password is the open-cash password of the point; empty is none (the sales screen
+-- asks for it when it is not empty).
+UPDATE SettingsProgram SET Password = N'' WHERE ID = 45;
+-- Setting 25 prints the invoice (setting 13, the wizard's "print invoice now") with each order.
+UPDATE SettingsProgram SET Status = N'1' WHERE ID = 25;
 -- Company 1, which the wizard's company step updates and the reports join to their rows; its name
 -- and tax number are read as text before the branch (A_SharedClass.Get_CompanyInfo).
 INSERT INTO Company_Informations (Comp_ID, Comp_AName, Comp_EName, Tax_Number, CompID, BranchID) VALUES (1, N'', N'', N'', 1, 1);
@@ -2756,6 +2761,11 @@ INSERT INTO UserPremissions (User_ID, CompID, BranchID, AllowOpenCash, AllowStaf
 VALUES (1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 0, N'100',
     N'', N'', N'', N'', N'', N'', N'', N'', N'', N'', N'', N'', N'', N'', N'', N'', N'0', 0);
 INSERT INTO Customers (Cust_ID, Cust_Name, Cust_Grp_No, Cust_Status_No, CompID, BranchID, Register_Date) VALUES (1, N'Cash customer', 1, 1, 1, 1, GETDATE());
+-- The customers that the code reserves: 2 the offer customer (its sales are saved as the cash
+-- customer's), 1000000 the EBT customer and 10000001 the Visa customer (a card sale of the cash
+-- customer). The customer card numbers a new customer after the highest below 1000000.
+INSERT INTO Customers (Cust_ID, Cust_Name, Cust_Grp_No, Cust_Status_No, CompID, BranchID, Register_Date) VALUES
+ (2, N'offer', 1, 1, 1, 1, GETDATE()), (1000000, N'EBT customer', 1, 1, 1, 1, GETDATE()), (10000001, N'Visa customer', 1, 1, 1, 1, GETDATE());
 INSERT INTO CustomersGroups (Cust_Group_ID, Cust_Group_Name, Cust_Group_NameEng, Cust_Group_Status, Cust_Group_Discount, CompID, BranchID) VALUES (1, N'عام', N'General', 1, 0, 1, 1);
 INSERT INTO CustomersGroups_Status (CustGrp_Status_ID, CustGrp_Status_Desc, CompID, BranchID) VALUES (1, N'Active', 1, 1), (2, N'Inactive', 1, 1);
 INSERT INTO Stores (Store_ID, Store_AName, Store_EName, SalesStore, PurchasesStore, BranchNo, BranchID, CompID) VALUES (1, N'المخزن الرئيسي', N'Main store', 1, 1, 1, 1, 1);

@@ -74,7 +74,7 @@ Partial Public Class frmFrontOffice
     Private Sub CheckLessLimitOfRequest(ByVal RemainingQty As Object, ByVal MinQty As Object, ByVal ItemName As Object)
         If IsDBNull(MinQty) OrElse IsDBNull(RemainingQty) Then Exit Sub
         If Val(RemainingQty.ToString) <= Val(MinQty.ToString) Then
-            If Not ProductNameOutlimitOfRequest.Contains(ItemName.ToString) Then
+            If InStr(ProductNameOutlimitOfRequest, ItemName.ToString) = 0 Then
                 ProductNameOutlimitOfRequest &= ItemName.ToString & vbCrLf
             End If
             btn_Alart.Visible = True
@@ -357,7 +357,20 @@ Partial Public Class frmFrontOffice
 
 #Region "Printing and the cash box"
     Private Sub PrintTheLastInvoice(ByVal R_ID As Integer, ByVal CloseTable As Boolean, ByVal PosNo As Integer, ByVal InvoiceNo As Integer, ByVal PremiumTotal As Double)
-        PrintCrystalReport.PrintTheLastInvoiceBySetting(OrderNumberingMethode, PrintToA4, PosNo, True, R_ID, CloseTable, CompanyIncludeTax, False, dTotalPrice, bSysIsAutoRepair, sCustomerCarNumber, InvoiceNo, -1)
+        PrintCrystalReport.PrintTheLastInvoiceBySetting(OrderNumberingMethode, PrintToA4, PosNo, True, R_ID, CloseTable, CompanyIncludeTax, False, PremiumTotal, bSysIsAutoRepair, sCustomerCarNumber, InvoiceNo, -1)
+    End Sub
+
+    ''' <summary>
+    ''' Prints the invoice that ProceduresPostAddingTheNewInvoice has just saved, from the copies it
+    ''' made of its point, number and total; then the table is released as after an update's print.
+    ''' </summary>
+    Private Sub BackgroundWorker1_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
+        PrintTheLastInvoice(nR_ID, CloseTable, Xipoint_No, XiInv_No, XInvoiceTotal)
+    End Sub
+
+    Private Sub BackgroundWorker1_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
+        nR_ID = -1
+        CloseTable = False
     End Sub
 
     ''' <summary>

@@ -267,6 +267,35 @@ Public Class User
         AskNoOfVistors = CInt(Val(s(226)))
         PrintShortFirstReportInCloseCash = B(s(227))
         FormatDecimals = SettingText(s(228))
+        ' PrintCrystalReport prints the slips from SharedModule: the point's printers (settings 1 to
+        ' 25, each slip's activity, printer and language) and the copies and limits read above.
+        SharedModule.PrintOrderWithTDS = CInt(Val(s(0)))
+        SharedModule.PrintOrderWithTDSPrinterName = SettingText(s(1))
+        SharedModule.PrintOrderWithTDSLanguage = CInt(Val(s(2)))
+        SharedModule.PrintOrderWithOutTDS = CInt(Val(s(3)))
+        SharedModule.PrintOrderWithOutTDSPrinterName = SettingText(s(4))
+        SharedModule.PrintOrderWithOutTDSLanguage = CInt(Val(s(5)))
+        SharedModule.PrintKitchen = CInt(Val(s(6)))
+        SharedModule.PrintKitchenPrinterName = SettingText(s(7))
+        SharedModule.PrintKitchenLanguage = CInt(Val(s(8)))
+        SharedModule.PrintHold = CInt(Val(s(9)))
+        SharedModule.PrintHoldPrinterName = SettingText(s(10))
+        SharedModule.PrintHoldLanguage = CInt(Val(s(11)))
+        SharedModule.PrintInvoice = CInt(Val(s(12)))
+        SharedModule.PrintInvoicePrinterName = SettingText(s(13))
+        SharedModule.PrintInvoiceLanguage = CInt(Val(s(14)))
+        SharedModule.PrintInvoiceWithOutTDS = CInt(Val(s(21)))
+        SharedModule.PrintInvoiceLanguageWithOutTDS = CInt(Val(s(22)))
+        SharedModule.PrintInvoicePrinterNameWithOutTDS = SettingText(s(23))
+        SharedModule.PrintInvoiceWithTheOrder = CInt(Val(s(24)))
+        SharedModule.PrintInClose = PrintInClose
+        SharedModule.PrintInvoiceValue = PrintInvoiceValue
+        SharedModule.ShowOrderSecreen = ShowOrderSecreen
+        SharedModule.ActivePrinters = ActivePrinters
+        SharedModule.NoOfInvoiceCopys = NoOfInvoiceCopys
+        SharedModule.PrintTowCopys = PrintTowCopys
+        SharedModule.A4PrinterName = A4PrinterName
+        SharedModule.StartTime = StartTime
         Return True
     End Function
     Private Shared Function SettingText(ByVal value As String) As String

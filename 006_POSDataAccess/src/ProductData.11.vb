@@ -140,7 +140,7 @@ Partial Public Class ProductData
     End Function
 
     Public Shared Function dtGetProductBarcodeByID22(ByVal P_ID As String, ByVal CompID As Integer, ByVal BranchID As Integer) As DataTable
-        Return Fill("SELECT P_ID, P_Barcode, P_ADesc, P_EDesc FROM Products WHERE P_Barcode = @P_ID AND CompID = @CompID AND BranchID = @BranchID", "@P_ID", P_ID, "@CompID", CompID, "@BranchID", BranchID)
+        Return Fill("SELECT P_ID, P_Barcode, P_ADesc, P_EDesc, P_Price1, P_Cost, P_Current_Qnty FROM Products WHERE P_Barcode = @P_ID AND CompID = @CompID AND BranchID = @BranchID", "@P_ID", P_ID, "@CompID", CompID, "@BranchID", BranchID)
     End Function
 
     Public Shared Function GetPointsFromPro(ByVal Barcode As String, ByVal CompID As Integer, ByVal BranchID As Integer) As Double
