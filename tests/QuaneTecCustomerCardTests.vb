@@ -36,4 +36,34 @@ Public Class QuaneTecCustomerCardTests
         Assert.Equal("Card customer Lina", Assert.Single(rows.Cast(Of DataRow))("Cust_Name"))
         Assert.Equal("", POSDataAccess.SharedModule.BranchIPAddress)
     End Sub
+
+    ' A customer saved on the card with a city and one of its regions is found again by part of its
+    ' name (the card's search) and shown with them, ready for Update.
+    <Fact>
+    Public Sub CustomerWithCityAndRegionIsFoundBySearch()
+        POSDataAccess.CitiesData.AddCities(71, "Zarqa", "Zarqa", 1, 1)
+        POSDataAccess.RegionData.Region_Insert(72, 71, "Hashemi", "Hashemi", "1.5", "0", "", "", "1", False, False, True, 0, 1, 1, "", 1, 0, 1)
+        OnSta(Sub()
+                  EditCust = ""
+                  Using card As New frm_Customer(False, False)
+                      card.Show()
+                      card.btn_StripNew.PerformClick()
+                      card.txtCustPhone.Text = "0796610071"
+                      card.txtCustName.Text = "Card customer Zaid"
+                      card.Cmd_City.SelectedValue = 71
+                      Assert.Equal("Hashemi", card.Cmd_Region.Text)
+                      WhenOpen(Of frm_Msg)(Sub(m) m.Close())
+                      card.btn_StripSave.PerformClick()
+                  End Using
+                  Using card As New frm_Customer(False, False)
+                      card.Show()
+                      card.Txt_Search.Text = "Zaid"
+                      card.btn_search.PerformClick()
+                      Assert.Equal("Card customer Zaid", card.txtCustName.Text)
+                      Assert.Equal("0796610071", card.txtCustPhone.Text)
+                      Assert.Equal(72, CInt(card.Cmd_Region.SelectedValue))
+                      Assert.True(card.btn_StripUpdate.Enabled)
+                  End Using
+              End Sub)
+    End Sub
 End Class

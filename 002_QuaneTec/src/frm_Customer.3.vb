@@ -325,12 +325,13 @@ Partial Public Class frm_Customer
     End Sub
 
     ''' <summary>
-    ''' The delivery value of the selected region goes into txt_D_No (0 when the region has none).
+    ''' The delivery value of the selected region is shown in the fee label, as FillRegion shows it
+    ''' (txt_D_No holds the linked client's number, which is saved as Client_Identifier_ID).
     ''' </summary>
     Private Sub GetDValue()
         If Cmd_Region.SelectedValue Is Nothing OrElse Not IsNumeric(Cmd_Region.SelectedValue) Then Exit Sub
         Dim dt As DataTable = Customer.SelectDValue(Cmd_Region.SelectedValue, CompID, cmbBranches.SelectedValue)
-        txt_D_No.Text = If(dt.Rows.Count > 0 AndAlso Not IsDBNull(dt.Rows(0)(0)), dt.Rows(0)(0).ToString, "0")
+        lbl_ZDeliveryValue.Text = Val(If(dt.Rows.Count > 0, dt.Rows(0)(0).ToString, "0")).ToString("0.000")
     End Sub
 
     ''' <summary>

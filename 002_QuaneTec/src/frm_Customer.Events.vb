@@ -20,4 +20,60 @@ Partial Public Class frm_Customer
             txtCustName.Focus()
         End If
     End Sub
+
+    ''' <summary>
+    ''' Choosing a city lists its regions (a customer is read back with its city and region).
+    ''' </summary>
+    Private Sub Cmd_City_SelectedIndexChanged(sender As Object, e As EventArgs) Handles Cmd_City.SelectedIndexChanged
+        If Cmd_City.SelectedValue IsNot Nothing Then FillRegion(Cmd_City.SelectedValue)
+    End Sub
+
+    ''' <summary>
+    ''' The number set by the tree (or by Load for EditCust) shows that customer on the card, so that
+    ''' Update saves the customer as it was read.
+    ''' </summary>
+    Private Sub txtCustNo_TextChanged(sender As Object, e As EventArgs) Handles txtCustNo.TextChanged
+        Dim ds As DataSet = Customer.GetCustomerInformations_ByID(Val(txtCustNo.Text), CompID, cmbBranches.SelectedValue)
+        If ds.Tables(0).Rows.Count = 0 Then Exit Sub
+        Dim row As DataRow = ds.Tables(0).Rows(0)
+        cmbCustGrp.SelectedValue = row("Cust_Grp_No")
+        txtCustSSN.Text = row("Cust_SSN").ToString
+        txtCustName.Text = row("Cust_Name").ToString
+        txtCustPhone.Text = row("Cust_Phone").ToString
+        txtCustFax.Text = row("Cust_Fax").ToString
+        txtCustAddress.Text = row("Cust_Address").ToString
+        txtCustEMail.Text = row("Cust_Email").ToString
+        txtNotes.Text = row("Notes").ToString
+        txtContactName.Text = row("Contact_Person").ToString
+        txtContactSSN.Text = row("Contact_SSN").ToString
+        txtContactMob.Text = row("Contact_Mobile").ToString
+        txtContactEmail.Text = row("Contact_Email").ToString
+        txtMax.Text = row("Cust_Max").ToString
+        cmbCustStatus.SelectedValue = row("Cust_Status_No")
+        txtDiscount.Text = row("Discount").ToString
+        cmbPayType.SelectedValue = row("Cust_Pay_Type")
+        CB_NeedStamp.Checked = row("NeedStamp").ToString = "True"
+        cmbTaxType.SelectedValue = row("TaxType")
+        cmbTypePrice.SelectedValue = row("PriceType")
+        tbPointCardAsVisaNumber.Text = row("PointsCard").ToString
+        txt_CustPhone2.Text = row("Phone2").ToString
+        Cmd_City.SelectedValue = row("CityID")
+        Cmd_Region.SelectedValue = row("RegionID")
+        cmbCountry.SelectedValue = row("country_ID")
+    End Sub
+
+    ''' <summary>
+    ''' The search box takes part of a customer's name (GetCustomerInformations_ByPartName): the first
+    ''' customer found is chosen in the tree, which shows it on the card.
+    ''' </summary>
+    Private Sub btn_search_Click(sender As Object, e As EventArgs) Handles btn_search.Click
+        Dim dt As DataTable = Customer.GetCustomerInformations_ByPartName(Txt_Search.Text.Trim, CompID, cmbBranches.SelectedValue).Tables(0)
+        If dt.Rows.Count = 0 Then Exit Sub
+        Load_TreeCustomer()
+        For Each group As TreeNode In TreeCustomer.Nodes
+            For Each node As TreeNode In group.Nodes
+                If node.Tag.ToString = dt.Rows(0)("Cust_ID").ToString Then TreeCustomer.SelectedNode = node
+            Next
+        Next
+    End Sub
 End Class
