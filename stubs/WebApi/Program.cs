@@ -1,5 +1,6 @@
 // Stand-in for the web APIs that 005_APIProject calls (the customer API: list and add customers of
-// an api_key; the cloud server that takes the invoices that 002 transfers). It listens on this
+// an api_key; the cloud server that takes the invoices that 002 transfers) and for the SMS gateway
+// that 002's Frm_SMS sends to (GET /sms with msg and mobile_number). It listens on this
 // machine only, at the address given as the first argument (default http://127.0.0.1:5080/), and
 // keeps what is posted to it in memory for as long as it runs.
 using System.Net;
@@ -10,6 +11,7 @@ using System.Text.Json.Nodes;
 var prefix = args.Length > 0 ? args[0] : "http://127.0.0.1:5080/";
 var customers = new Dictionary<string, List<JsonObject>>();
 var transferred = new List<JsonNode>();
+var messages = new List<JsonObject>();
 var listener = new HttpListener();
 listener.Prefixes.Add(prefix);
 listener.Start();
@@ -58,6 +60,18 @@ while (true)
                 if (rows == null) { status = 400; answer = new JsonObject { ["success"] = false }; break; }
                 transferred.AddRange(rows.Select(r => r.DeepClone()));
                 answer = new JsonObject { ["success"] = true };
+                break;
+            case "GET /sms":
+                // A message (the link typed on Frm_SMS, one GET per customer) is kept; without a
+                // mobile_number the kept messages are listed.
+                if (req.QueryString["mobile_number"] == null)
+                {
+                    answer = new JsonArray(messages.Select(m => (JsonNode)m.DeepClone()).ToArray());
+                    break;
+                }
+                var message = new JsonObject { ["mobile_number"] = req.QueryString["mobile_number"], ["msg"] = req.QueryString["msg"], ["from"] = req.QueryString["from"] };
+                messages.Add(message);
+                answer = message.DeepClone();
                 break;
             default:
                 status = 404;
