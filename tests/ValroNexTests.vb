@@ -1,7 +1,8 @@
 Imports POSDataAccess
 
-' 001 posts a sale from the program's database to the ledger (Acc_Tran_day), as the program's
-' transfer to accounting does with New ValroNex.Transaction(ConnectionString, ...).
+' 001 posts to the ledger (Acc_Tran_day, Acc_AccountDetail) as the settings screen's accounting
+' page does: New ValroNex.Transaction(ConnectionString, ConnectionStringAccount), a supplier
+' copied into the chart of accounts, a cash payment voucher posted for branch 1.
 <Collection("WizardDatabase")>
 Public Class ValroNexTests
     Private ReadOnly db As WizardDatabase
@@ -11,19 +12,23 @@ Public Class ValroNexTests
     End Sub
 
     <Fact>
-    Public Sub SaleIsPostedAsABalancedVoucherAndPostingAgainReplacesIt()
-        db.Scalar("INSERT INTO SettingAccount (BranchNo, CashAccount, SalesAccount, Tax16, Vtinv) VALUES (9, 1101, 4101, 2201, 5)")
-        db.Scalar("INSERT INTO MasterInvoice (Invoice_No, point_No, Branch_No, Company_No, Sell_Date, Sell_Time, Customer_No, payment_type_No, Paid_Value) VALUES (80, 1, 9, 1, '2024-04-02', '2024-04-02 09:30', 1, 1, 20.88)")
-        db.Scalar("INSERT INTO SlaveInv (Inv_No, POSNo, BranchNo, IndexRow, Item_Barcode, Qty, Sell_Price, Tax_Per, Discount_Per) VALUES (80, 1, 9, 1, '1001', 2, 10, 0.16, 0.1)")
-        Dim trans As New ValroNex.Transaction(SharedModule.ConStr(False), SharedModule.ConStr(False))
-        trans.TransSales(80, 9, New Date(2024, 4, 2), 1, 9)
-        trans.TransSales(80, 9, New Date(2024, 4, 2), 1, 9)
+    Public Sub SupplierAndPaymentVoucherArePostedAndPostingAgainReplacesThem()
+        If CInt(db.Scalar("SELECT COUNT(*) FROM SettingAccount WHERE BranchNo = 1")) = 0 Then
+            db.Scalar("INSERT INTO SettingAccount (BranchNo, CashAccount, Suppliers) VALUES (1, 1101, 2101)")
+        End If
+        Dim cash = db.Scalar("SELECT CashAccount FROM SettingAccount WHERE BranchNo = 1").ToString()
+        db.Scalar("INSERT INTO Suppliers (Sup_ID, Sup_Name, Sup_Phone1, Acc, CompID, BranchID) VALUES (81, N'Olive Mill', N'0791118181', N'210100081', 1, 1)")
+        Dim trans As New ValroNex.Transaction(SharedModule.ConStr(False), Nothing)
+        For i = 1 To 2
+            Assert.True(trans.TransferSupplier(81, 1, 1))
+            trans.TransVoucher(81, New Date(2024, 5, 6), 40.5, 1, 1, "210100081", "", "Olive oil ", "", 1, 1)
+        Next
 
-        Assert.Equal(3, CInt(db.Scalar("SELECT COUNT(*) FROM Acc_Tran_day WHERE Vo_no = 80 AND VoutcherTypeNo = 5")))
-        Assert.Equal(20.88, CDbl(db.Scalar("SELECT Debt FROM Acc_Tran_day WHERE Vo_no = 80 AND AccountDetailNO = '1101'")), 3)
-        Assert.Equal(2.88, CDbl(db.Scalar("SELECT Credit FROM Acc_Tran_day WHERE Vo_no = 80 AND AccountDetailNO = '2201'")), 3)
-        Assert.Equal(18.0, CDbl(db.Scalar("SELECT Credit FROM Acc_Tran_day WHERE Vo_no = 80 AND AccountDetailNO = '4101'")), 3)
-        Assert.Equal(2, CInt(db.Scalar("SELECT COUNT(*) FROM Tbl_TransSale WHERE InvNo = 80 AND IsSale = 1")))
+        Assert.Equal("Olive Mill", db.Scalar("SELECT AccountDetailNameAr FROM Acc_AccountDetail WHERE AccountDetailID = '210100081'"))
+        Assert.Equal(1, CInt(db.Scalar("SELECT COUNT(*) FROM Acc_AccountDetail WHERE AccountDetailID = '210100081'")))
+        Assert.Equal(2, CInt(db.Scalar("SELECT COUNT(*) FROM Acc_Tran_day WHERE Vo_no = 81 AND VoutcherTypeNo = 3")))
+        Assert.Equal(40.5, CDbl(db.Scalar("SELECT Credit FROM Acc_Tran_day WHERE Vo_no = 81 AND VoutcherTypeNo = 3 AND AccountDetailNO = '" & cash & "'")), 3)
+        Assert.Equal(40.5, CDbl(db.Scalar("SELECT Debt FROM Acc_Tran_day WHERE Vo_no = 81 AND VoutcherTypeNo = 3 AND AccountDetailNO = '210100081'")), 3)
     End Sub
 
 End Class

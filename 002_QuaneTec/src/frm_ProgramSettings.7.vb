@@ -402,6 +402,7 @@ Partial Public Class frm_ProgramSettings
         Dim dt As DataTable = POSBuissnes.programsettings.FillAccountIntegration()
         If dt Is Nothing OrElse dt.Rows.Count = 0 Then Exit Sub
         Dim row As DataRow = dt.Rows(0)
+        txtBoxAccount.Text = row("BoxAccount").ToString
         txtSalesAccount.Text = row("SalesAccount").ToString
         txtReturnSalesAccount.Text = row("ReturnSalesAccount").ToString
         txtPurchasesAccount.Text = row("PurchasesAccount").ToString
