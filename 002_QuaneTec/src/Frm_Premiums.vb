@@ -22,14 +22,23 @@ Public Class Frm_Premiums
         cmbCustomer.ValueMember = "Cust_ID"
         If nCustIDFromSales <> -1 Then cmbCustomer.SelectedValue = nCustIDFromSales
         cmbCustomer.Enabled = Not bFromSalesOpen
+        ' A sale hands its price in; from the menu the total is typed.
+        txtSalePrice.ReadOnly = bFromSalesOpen
         txtSalePrice.Text = SalePrice
         txtFirstPaid.Text = "0"
         txtPremiumCounts.Text = "1"
         btn_Save.Enabled = Not IsDetails
+        FillPremiums()
+        CalculatePremium()
+    End Sub
+
+    ''' <summary>
+    ''' The statement lists the premiums of the chosen customer.
+    ''' </summary>
+    Private Sub FillPremiums() Handles cmbCustomer.SelectionChangeCommitted
         If IsDetails AndAlso cmbCustomer.SelectedValue IsNot Nothing Then
             gvPremiums.DataSource = Premiums._GetMasterPremiums(cmbCustomer.SelectedValue, Date.MinValue, Date.Now)
         End If
-        CalculatePremium()
     End Sub
 
     Private Function PremiumValue() As Double
@@ -37,7 +46,7 @@ Public Class Frm_Premiums
         Return Math.Round((Val(txtSalePrice.Text) - Val(txtFirstPaid.Text)) / Int(Val(txtPremiumCounts.Text)), 3)
     End Function
 
-    Private Sub CalculatePremium() Handles txtFirstPaid.TextChanged, txtPremiumCounts.TextChanged
+    Private Sub CalculatePremium() Handles txtSalePrice.TextChanged, txtFirstPaid.TextChanged, txtPremiumCounts.TextChanged
         txtPremiumValue.Text = PremiumValue()
     End Sub
 

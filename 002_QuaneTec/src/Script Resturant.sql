@@ -1242,7 +1242,9 @@ CREATE TABLE [dbo].[Points_Informations] (
     [LastBackUp] nvarchar(255) NULL,
     [LastInv] date NULL,
     [Outlet_ID] nvarchar(255) NULL,
-    [SearchItems] nvarchar(255) NULL
+    [SearchItems] nvarchar(255) NULL,
+    -- 1 shows the contracts menu on this point's main window (MainForm.GetPointInfo).
+    [Contract] int NULL DEFAULT 1
 );
 GO
 CREATE TABLE [dbo].[PreMasterInvoice] (
@@ -4536,8 +4538,8 @@ BEGIN
     ORDER BY pt.Pymnt_Type_ID;
 END
 GO
--- Customer statement: invoices (debit) and receipt vouchers (credit) in date order; the second
--- result is the balance brought forward.
+-- Customer statement: invoices (debit) and receipt vouchers (credit) in date order, whole days from
+-- the first date to the last (vouchers keep their time); the second result is the balance brought forward.
 CREATE PROCEDURE [dbo].[SP_StatmentOfAccount]
     @Customer_No int = NULL, @FromDate datetime = NULL, @ToDate datetime = NULL, @BranchNo int = -1, @lang int = 0, @AllPaymentTypes bit = 1
 AS
@@ -4549,11 +4551,11 @@ BEGIN
     UNION ALL
     SELECT 2, v.Receipt_Voucher_ID, v.Receipt_Voucher_Date, v.Statment, v.Statment, CAST(0 AS float), v.Receipt_Voucher_Val
     FROM Receipt_Vouchers v
-    WHERE v.Receipt_From = @Customer_No AND v.Receipt_Voucher_Date BETWEEN @FromDate AND @ToDate AND (@BranchNo = -1 OR v.BranchID = @BranchNo)
+    WHERE v.Receipt_From = @Customer_No AND CAST(v.Receipt_Voucher_Date AS date) BETWEEN CAST(@FromDate AS date) AND CAST(@ToDate AS date) AND (@BranchNo = -1 OR v.BranchID = @BranchNo)
     ORDER BY DocDate, vType;
     SELECT ISNULL((SELECT SUM(m.Paid_Value) FROM MasterInvoice m WHERE m.Customer_No = @Customer_No AND m.Sell_Date < CAST(@FromDate AS date)
                    AND (@BranchNo = -1 OR m.Branch_No = @BranchNo) AND (@AllPaymentTypes = 1 OR m.payment_type_No = 7)), 0)
-         - ISNULL((SELECT SUM(v.Receipt_Voucher_Val) FROM Receipt_Vouchers v WHERE v.Receipt_From = @Customer_No AND v.Receipt_Voucher_Date < @FromDate
+         - ISNULL((SELECT SUM(v.Receipt_Voucher_Val) FROM Receipt_Vouchers v WHERE v.Receipt_From = @Customer_No AND v.Receipt_Voucher_Date < CAST(@FromDate AS date)
                    AND (@BranchNo = -1 OR v.BranchID = @BranchNo)), 0) AS OpeningBalance;
 END
 GO

@@ -480,8 +480,8 @@ Public Class frmReceiptCash
         Catch ex As Exception
 
         End Try
-        ' Result 0 is treated as a successful save. Only then is the form closed.
-        If Result = 0 Then
+        ' SaveRecepitCash returns 1 when the close is saved. Only then is the form closed.
+        If Result = 1 Then
             If modGame.PrintShortReportInCloseCash = True Then
                 Dim r As New frmCrystal_ReportsViewer
                 If modGame.SalePriceType = 1 Then

@@ -89,7 +89,7 @@ Public Class frm_ReceiptVoucher
         End If
         Dim ID As Integer = Val(txtReceiptVouchNo.Text)
         Dim oVoucher As New ReceiptVoucher
-        oVoucher.AddReceiptVoucher(ID, dtpDate.Value, cmbCustomer.SelectedValue, Val(txtValue.Text), txtStatment.Text, 1, 0, 0, "", dtpDate.Value, False, False, True, False, CSModule.GetPos, My.Settings.UserId, False)
+        oVoucher.AddReceiptVoucher(ID, dtpDate.Value, cmbCustomer.SelectedValue, Val(txtValue.Text), txtStatment.Text, 1, 0, 0, "", dtpDate.Value, False, False, True, True, CSModule.GetPos, My.Settings.UserId, False)
         If VoucherType = 1 Then
             Customer.UpdateCustomerPayment(VoucherID, VoucherValue, VoucherNo, Voucherdate, 1, CompID, LocalBranchNo)
         End If

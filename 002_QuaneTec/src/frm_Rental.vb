@@ -54,10 +54,10 @@ Public Class frm_Rental
     Private Sub DG_Custmer_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DG_Custmer.CellClick
         If e.RowIndex <> -1 Then
             Try
-                txt_No.Text = DG_Custmer.Rows.Item(e.RowIndex).Cells("No2").Value
-                txt_name.Text = DG_Custmer.Rows.Item(e.RowIndex).Cells("Name2").Value
-                txt_phone.Text = DG_Custmer.Rows.Item(e.RowIndex).Cells("Phone2").Value
-                txt_adress.Text = DG_Custmer.Rows.Item(e.RowIndex).Cells("adress2").Value
+                txt_No.Text = DG_Custmer.Rows.Item(e.RowIndex).Cells("Col_No1").Value
+                txt_name.Text = DG_Custmer.Rows.Item(e.RowIndex).Cells("Col_CustName").Value
+                txt_phone.Text = DG_Custmer.Rows.Item(e.RowIndex).Cells("Col_Phone").Value
+                txt_adress.Text = DG_Custmer.Rows.Item(e.RowIndex).Cells("Col_Address").Value
                 ' The row index of the chosen customer is kept in Label16 and later passed as
                 ' VoucherCustommerNo.
                 Label16.Text = e.RowIndex
@@ -213,11 +213,11 @@ Public Class frm_Rental
         End If
         Try
             DG_Payment.DataSource = POSBuissnes.Customer.SelectAll_RentCustomerPayment(CInt(txt_No.Text), CompID, LocalBranchNo).Tables(0)
-            txt_TotalP.Text = DG_Payment.Rows(0).Cells("P_Total").Value
+            txt_TotalP.Text = DG_Payment.Rows(0).Cells("Col_ContractValue").Value
             ' The index is the row count minus one, so this assumes item k of ComboBox2 stands for
             ' k+1 installments. With more rows than items this throws, and the Catch ignores it.
             ComboBox2.SelectedIndex = DG_Payment.Rows.Count - 1
-            Label12.Text = DG_Payment.Rows(0).Cells("No2").Value
+            Label12.Text = DG_Payment.Rows(0).Cells("Col_Id").Value
             Label13.Text = 0
         Catch ex As Exception
 
@@ -296,9 +296,9 @@ Public Class frm_Rental
         End If
         Try
             DG_Payment.DataSource = POSBuissnes.Customer.SelectAll_RentCustomerPayment(CInt(txt_No.Text), CompID, LocalBranchNo).Tables(0)
-            txt_TotalP.Text = DG_Payment.Rows(0).Cells("P_Total").Value
+            txt_TotalP.Text = DG_Payment.Rows(0).Cells("Col_ContractValue").Value
             ComboBox2.SelectedIndex = DG_Payment.Rows.Count - 1
-            Label12.Text = DG_Payment.Rows(0).Cells("No2").Value
+            Label12.Text = DG_Payment.Rows(0).Cells("Col_Id").Value
             Label13.Text = 0
         Catch ex As Exception
 
@@ -322,49 +322,49 @@ Public Class frm_Rental
 
                 ' The contract value is filled before the combo indexes are set, because their
                 ' change handlers show a prompt when it is empty.
-                txt_TotalP.Text = DG_Payment.Rows(0).Cells("P_Total").Value
-                ComboBox1.SelectedIndex = DG_Payment.Rows(0).Cells("P_type").Value
+                txt_TotalP.Text = DG_Payment.Rows(0).Cells("Col_ContractValue").Value
+                ComboBox1.SelectedIndex = DG_Payment.Rows(0).Cells("Col_Type").Value
                 ComboBox2.SelectedIndex = DG_Payment.Rows.Count - 1
-                DateTimePicker1.Text = DG_Payment.Rows(0).Cells("P_Date").Value
-                DateTimePicker3.Text = DG_Payment.Rows(DG_Payment.Rows.Count - 1).Cells("P_Date").Value
+                DateTimePicker1.Text = DG_Payment.Rows(0).Cells("Col_PaymentDate").Value
+                DateTimePicker3.Text = DG_Payment.Rows(DG_Payment.Rows.Count - 1).Cells("Col_PaymentDate").Value
 
                 Label12.Text = 0
                 Label13.Text = 0
 
                 For i1 As Integer = 0 To DG_Payment.RowCount - 1
-                    If DG_Payment.Rows(i1).Cells("P_statuse").Value = 0 Then
+                    If DG_Payment.Rows(i1).Cells("Col_Case").Value = 0 Then
                         ' The comparison includes the current time, so an installment dated today
                         ' already counts as overdue. Unpaid and due rows are red, unpaid future
                         ' rows are orange, and paid rows are green.
-                        If DG_Payment.Rows(i1).Cells("P_Date").Value <= Date.Now Then
-                            DG_Payment.Rows(i1).Cells("P_statuse").Style.ForeColor = Color.Red
-                            DG_Payment.Rows(i1).Cells("No").Style.ForeColor = Color.Red
-                            DG_Payment.Rows(i1).Cells("P_value").Style.BackColor = Color.Red
-                            DG_Payment.Rows(i1).Cells("P_value").Style.ForeColor = Color.White
-                            DG_Payment.Rows(i1).Cells("P_Date").Style.BackColor = Color.Red
-                            DG_Payment.Rows(i1).Cells("P_Date").Style.ForeColor = Color.White
-                            DG_Payment.Rows(i1).Cells("P_Total").Style.ForeColor = Color.Red
+                        If DG_Payment.Rows(i1).Cells("Col_PaymentDate").Value <= Date.Now Then
+                            DG_Payment.Rows(i1).Cells("Col_Case").Style.ForeColor = Color.Red
+                            DG_Payment.Rows(i1).Cells("Col_Id").Style.ForeColor = Color.Red
+                            DG_Payment.Rows(i1).Cells("Col_PaymentValue").Style.BackColor = Color.Red
+                            DG_Payment.Rows(i1).Cells("Col_PaymentValue").Style.ForeColor = Color.White
+                            DG_Payment.Rows(i1).Cells("Col_PaymentDate").Style.BackColor = Color.Red
+                            DG_Payment.Rows(i1).Cells("Col_PaymentDate").Style.ForeColor = Color.White
+                            DG_Payment.Rows(i1).Cells("Col_ContractValue").Style.ForeColor = Color.Red
 
                         Else
-                            DG_Payment.Rows(i1).Cells("P_statuse").Style.ForeColor = Color.Orange
-                            DG_Payment.Rows(i1).Cells("No").Style.ForeColor = Color.Orange
-                            DG_Payment.Rows(i1).Cells("P_value").Style.BackColor = Color.Orange
-                            DG_Payment.Rows(i1).Cells("P_value").Style.ForeColor = Color.White
-                            DG_Payment.Rows(i1).Cells("P_Date").Style.BackColor = Color.Orange
-                            DG_Payment.Rows(i1).Cells("P_Date").Style.ForeColor = Color.White
-                            DG_Payment.Rows(i1).Cells("P_Total").Style.ForeColor = Color.Orange
+                            DG_Payment.Rows(i1).Cells("Col_Case").Style.ForeColor = Color.Orange
+                            DG_Payment.Rows(i1).Cells("Col_Id").Style.ForeColor = Color.Orange
+                            DG_Payment.Rows(i1).Cells("Col_PaymentValue").Style.BackColor = Color.Orange
+                            DG_Payment.Rows(i1).Cells("Col_PaymentValue").Style.ForeColor = Color.White
+                            DG_Payment.Rows(i1).Cells("Col_PaymentDate").Style.BackColor = Color.Orange
+                            DG_Payment.Rows(i1).Cells("Col_PaymentDate").Style.ForeColor = Color.White
+                            DG_Payment.Rows(i1).Cells("Col_ContractValue").Style.ForeColor = Color.Orange
 
                         End If
                     Else
-                        DG_Payment.Rows(i1).Cells("P_statuse").Style.ForeColor = Color.Green
-                        DG_Payment.Rows(i1).Cells("No").Style.ForeColor = Color.Green
-                        DG_Payment.Rows(i1).Cells("P_value").Style.BackColor = Color.Green
-                        DG_Payment.Rows(i1).Cells("P_Date").Style.ForeColor = Color.Green
-                        DG_Payment.Rows(i1).Cells("P_Total").Style.ForeColor = Color.Green
+                        DG_Payment.Rows(i1).Cells("Col_Case").Style.ForeColor = Color.Green
+                        DG_Payment.Rows(i1).Cells("Col_Id").Style.ForeColor = Color.Green
+                        DG_Payment.Rows(i1).Cells("Col_PaymentValue").Style.BackColor = Color.Green
+                        DG_Payment.Rows(i1).Cells("Col_PaymentDate").Style.ForeColor = Color.Green
+                        DG_Payment.Rows(i1).Cells("Col_ContractValue").Style.ForeColor = Color.Green
 
                         ' txt_paymment is the sum of the paid installment values. txt_sub below is
                         ' the contract value minus that sum. For example, 12000 - 3000 = 9000.
-                        totalvoucher += DG_Payment.Rows(i1).Cells("P_value").Value
+                        totalvoucher += DG_Payment.Rows(i1).Cells("Col_PaymentValue").Value
                         txt_paymment.Text = totalvoucher.ToString("#.000")
                     End If
                 Next
@@ -405,11 +405,11 @@ Public Class frm_Rental
     Private Sub DG_Payment_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DG_Payment.CellClick
         If e.RowIndex <> -1 Then
             Try
-                Label12.Text = DG_Payment.Rows.Item(e.RowIndex).Cells("No").Value
-                Label13.Text = DG_Payment.Rows.Item(e.RowIndex).Cells("P_value").Value
-                Label14.Text = DG_Payment.Rows.Item(e.RowIndex).Cells("P_Date").Value
-                Label15.Text = DG_Payment.Rows.Item(e.RowIndex).Cells("P_statuse").Value
-                Label17.Text = DG_Payment.Rows.Item(e.RowIndex).Cells("ID").Value
+                Label12.Text = DG_Payment.Rows.Item(e.RowIndex).Cells("Col_Id").Value
+                Label13.Text = DG_Payment.Rows.Item(e.RowIndex).Cells("Col_PaymentValue").Value
+                Label14.Text = DG_Payment.Rows.Item(e.RowIndex).Cells("Col_PaymentDate").Value
+                Label15.Text = DG_Payment.Rows.Item(e.RowIndex).Cells("Col_Case").Value
+                Label17.Text = DG_Payment.Rows.Item(e.RowIndex).Cells("Col_No").Value
             Catch ex As Exception
             End Try
         Else
@@ -463,44 +463,44 @@ Public Class frm_Rental
         Try
             DG_Payment.DataSource = POSBuissnes.Customer.SelectAll_RentCustomerPayment(CInt(txt_No.Text), CompID, LocalBranchNo).Tables(0)
 
-            txt_TotalP.Text = DG_Payment.Rows(0).Cells("P_Total").Value
-            ComboBox1.SelectedIndex = DG_Payment.Rows(0).Cells("P_type").Value
+            txt_TotalP.Text = DG_Payment.Rows(0).Cells("Col_ContractValue").Value
+            ComboBox1.SelectedIndex = DG_Payment.Rows(0).Cells("Col_Type").Value
             ComboBox2.SelectedIndex = DG_Payment.Rows.Count - 1
-            DateTimePicker1.Text = DG_Payment.Rows(0).Cells("P_Date").Value
-            DateTimePicker3.Text = DG_Payment.Rows(DG_Payment.Rows.Count - 1).Cells("P_Date").Value
+            DateTimePicker1.Text = DG_Payment.Rows(0).Cells("Col_PaymentDate").Value
+            DateTimePicker3.Text = DG_Payment.Rows(DG_Payment.Rows.Count - 1).Cells("Col_PaymentDate").Value
 
             Label12.Text = 0
             Label13.Text = 0
 
             For i1 As Integer = 0 To DG_Payment.RowCount - 1
-                If DG_Payment.Rows(i1).Cells("P_statuse").Value = 0 Then
-                    If DG_Payment.Rows(i1).Cells("P_Date").Value <= Date.Now Then
-                        DG_Payment.Rows(i1).Cells("P_statuse").Style.ForeColor = Color.Red
-                        DG_Payment.Rows(i1).Cells("No").Style.ForeColor = Color.Red
-                        DG_Payment.Rows(i1).Cells("P_value").Style.BackColor = Color.Red
-                        DG_Payment.Rows(i1).Cells("P_value").Style.ForeColor = Color.White
-                        DG_Payment.Rows(i1).Cells("P_Date").Style.BackColor = Color.Red
-                        DG_Payment.Rows(i1).Cells("P_Date").Style.ForeColor = Color.White
-                        DG_Payment.Rows(i1).Cells("P_Total").Style.ForeColor = Color.Red
+                If DG_Payment.Rows(i1).Cells("Col_Case").Value = 0 Then
+                    If DG_Payment.Rows(i1).Cells("Col_PaymentDate").Value <= Date.Now Then
+                        DG_Payment.Rows(i1).Cells("Col_Case").Style.ForeColor = Color.Red
+                        DG_Payment.Rows(i1).Cells("Col_Id").Style.ForeColor = Color.Red
+                        DG_Payment.Rows(i1).Cells("Col_PaymentValue").Style.BackColor = Color.Red
+                        DG_Payment.Rows(i1).Cells("Col_PaymentValue").Style.ForeColor = Color.White
+                        DG_Payment.Rows(i1).Cells("Col_PaymentDate").Style.BackColor = Color.Red
+                        DG_Payment.Rows(i1).Cells("Col_PaymentDate").Style.ForeColor = Color.White
+                        DG_Payment.Rows(i1).Cells("Col_ContractValue").Style.ForeColor = Color.Red
 
                     Else
-                        DG_Payment.Rows(i1).Cells("P_statuse").Style.ForeColor = Color.Orange
-                        DG_Payment.Rows(i1).Cells("No").Style.ForeColor = Color.Orange
-                        DG_Payment.Rows(i1).Cells("P_value").Style.BackColor = Color.Orange
-                        DG_Payment.Rows(i1).Cells("P_value").Style.ForeColor = Color.White
-                        DG_Payment.Rows(i1).Cells("P_Date").Style.BackColor = Color.Orange
-                        DG_Payment.Rows(i1).Cells("P_Date").Style.ForeColor = Color.White
-                        DG_Payment.Rows(i1).Cells("P_Total").Style.ForeColor = Color.Orange
+                        DG_Payment.Rows(i1).Cells("Col_Case").Style.ForeColor = Color.Orange
+                        DG_Payment.Rows(i1).Cells("Col_Id").Style.ForeColor = Color.Orange
+                        DG_Payment.Rows(i1).Cells("Col_PaymentValue").Style.BackColor = Color.Orange
+                        DG_Payment.Rows(i1).Cells("Col_PaymentValue").Style.ForeColor = Color.White
+                        DG_Payment.Rows(i1).Cells("Col_PaymentDate").Style.BackColor = Color.Orange
+                        DG_Payment.Rows(i1).Cells("Col_PaymentDate").Style.ForeColor = Color.White
+                        DG_Payment.Rows(i1).Cells("Col_ContractValue").Style.ForeColor = Color.Orange
 
                     End If
                 Else
-                    DG_Payment.Rows(i1).Cells("P_statuse").Style.ForeColor = Color.Green
-                    DG_Payment.Rows(i1).Cells("No").Style.ForeColor = Color.Green
-                    DG_Payment.Rows(i1).Cells("P_value").Style.BackColor = Color.Green
-                    DG_Payment.Rows(i1).Cells("P_Date").Style.ForeColor = Color.Green
-                    DG_Payment.Rows(i1).Cells("P_Total").Style.ForeColor = Color.Green
+                    DG_Payment.Rows(i1).Cells("Col_Case").Style.ForeColor = Color.Green
+                    DG_Payment.Rows(i1).Cells("Col_Id").Style.ForeColor = Color.Green
+                    DG_Payment.Rows(i1).Cells("Col_PaymentValue").Style.BackColor = Color.Green
+                    DG_Payment.Rows(i1).Cells("Col_PaymentDate").Style.ForeColor = Color.Green
+                    DG_Payment.Rows(i1).Cells("Col_ContractValue").Style.ForeColor = Color.Green
 
-                    totalvoucher += DG_Payment.Rows(i1).Cells("P_value").Value
+                    totalvoucher += DG_Payment.Rows(i1).Cells("Col_PaymentValue").Value
                     txt_paymment.Text = totalvoucher.ToString("#.000")
                 End If
             Next

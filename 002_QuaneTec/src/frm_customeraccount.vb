@@ -89,7 +89,7 @@ Public Class frm_customeraccount
             ' their original order.
             For r As Integer = 0 To (cusgift.Tables(0).Rows.Count - 1)
                 With DV_Gift.Rows(r)
-                    P = DateTime.Now.Subtract(.Cells("Create_Date").Value)
+                    P = DateTime.Now.Subtract(.Cells("Col_Date").Value)
                 End With
 
 
@@ -101,16 +101,16 @@ Public Class frm_customeraccount
                 ' that are converted back to numbers for these comparisons.
                 If (D = 0) And (S < 12) Then
 
-                    DV_Gift.Rows(r).Cells("Gift_Barcode").Style.ForeColor = Color.Green
-                    DV_Gift.Rows(r).Cells("Create_Date").Style.ForeColor = Color.Green
-                    DV_Gift.Rows(r).Cells("Gift_Value").Style.ForeColor = Color.Green
-                    DV_Gift.Rows(r).Cells("CurrentValue").Style.BackColor = Color.Green
+                    DV_Gift.Rows(r).Cells("Col_Barcode").Style.ForeColor = Color.Green
+                    DV_Gift.Rows(r).Cells("Col_Date").Style.ForeColor = Color.Green
+                    DV_Gift.Rows(r).Cells("Col_Value").Style.ForeColor = Color.Green
+                    DV_Gift.Rows(r).Cells("Col_CurrentValue").Style.BackColor = Color.Green
                 Else
 
-                    DV_Gift.Rows(r).Cells("Gift_Barcode").Style.ForeColor = Color.Red
-                    DV_Gift.Rows(r).Cells("Create_Date").Style.ForeColor = Color.Red
-                    DV_Gift.Rows(r).Cells("Gift_Value").Style.ForeColor = Color.Red
-                    DV_Gift.Rows(r).Cells("CurrentValue").Style.ForeColor = Color.Red
+                    DV_Gift.Rows(r).Cells("Col_Barcode").Style.ForeColor = Color.Red
+                    DV_Gift.Rows(r).Cells("Col_Date").Style.ForeColor = Color.Red
+                    DV_Gift.Rows(r).Cells("Col_Value").Style.ForeColor = Color.Red
+                    DV_Gift.Rows(r).Cells("Col_CurrentValue").Style.ForeColor = Color.Red
                 End If
                 ' Both totals were set to 0 above, so += adds the values as numbers rather than
                 ' joining text. For example, 0 + 50 + 25 shows 75.

@@ -1182,11 +1182,10 @@ And (Receipt_Vouchers.Receipt_Voucher_Date <= @EDate) And
 
             SQLCmd.Parameters.AddWithValue("@CompID", CompID)
             SQLCmd.Parameters.AddWithValue("@BranchID", BranchID)
-            ' CDate parses the text in the current culture, and .Date sets midnight. A voucher
-            ' stored at 15:00 on ToDate is therefore outside BETWEEN unless it was stored with a
-            ' zero time.
+            ' CDate parses the text in the current culture, and .Date sets midnight. ToDate runs to
+            ' the end of its day, so a voucher stored at 15:00 on ToDate is listed.
             SQLCmd.Parameters.AddWithValue("@FromDate", CDate(FromDate).Date)
-            SQLCmd.Parameters.AddWithValue("@ToDate", CDate(ToDate).Date)
+            SQLCmd.Parameters.AddWithValue("@ToDate", CDate(ToDate).Date.AddDays(1).AddSeconds(-1))
             ' Customer -1 means all customers.
             If Customer <> -1 Then
                 CMD &= "AND (Receipt_Vouchers.Receipt_From = @Customer)"
@@ -1382,10 +1381,10 @@ WHERE Receipt_Vouchers. IsPremium = 'True'
         SQLCmd.CommandText = "SELECT    SUM(CASE WHEN Visibility = 0 THEN 0 ELSE Receipt_Voucher_Val END) AS Value FROM Receipt_Vouchers " _
                            & "WHERE 1 = 1 AND (Receipt_Voucher_Date >= @SDate ) 
                   AND (Receipt_Voucher_Date <= @EDate)  and CompID = @CompID and (BranchID=@BranchID or @BranchID  = -1 )"
-        ' Both bounds are truncated to midnight, so vouchers on EDate after 00:00:00 fall outside
-        ' the range.
+        ' The range runs from midnight of SDate to the end of EDate, so vouchers stored with a time
+        ' on EDate are counted.
         SQLCmd.Parameters.AddWithValue("@SDate", SDate.Date)
-        SQLCmd.Parameters.AddWithValue("@EDate", EDate.Date)
+        SQLCmd.Parameters.AddWithValue("@EDate", EDate.Date.AddDays(1).AddSeconds(-1))
         ' customer -1 means all customers.
         If customer <> -1 Then
             SQLCmd.CommandText &= " AND (Receipt_From = @Customer) "
