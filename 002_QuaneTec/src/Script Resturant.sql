@@ -1242,7 +1242,9 @@ CREATE TABLE [dbo].[Points_Informations] (
     [LastBackUp] nvarchar(255) NULL,
     [LastInv] date NULL,
     [Outlet_ID] nvarchar(255) NULL,
-    [SearchItems] nvarchar(255) NULL
+    [SearchItems] nvarchar(255) NULL,
+    -- 1 shows the contracts menu on this point's main window (MainForm.GetPointInfo).
+    [Contract] int NULL DEFAULT 1
 );
 GO
 CREATE TABLE [dbo].[PreMasterInvoice] (
@@ -2714,6 +2716,11 @@ BEGIN
 END
 -- The gift-voucher validity (114) and the return period (130) are day counts of 1 to 365.
 UPDATE SettingsProgram SET Status = N'1' WHERE ID IN (114, 130);
+-- Setting 45's password is the open-cash password of the point; empty is none (the sales screen
+-- asks for it when it is not empty).
+UPDATE SettingsProgram SET Password = N'' WHERE ID = 45;
+-- Setting 25 prints the invoice (setting 13, the wizard's "print invoice now") with each order.
+UPDATE SettingsProgram SET Status = N'1' WHERE ID = 25;
 -- Company 1, which the wizard's company step updates and the reports join to their rows; its name
 -- and tax number are read as text before the branch (A_SharedClass.Get_CompanyInfo).
 INSERT INTO Company_Informations (Comp_ID, Comp_AName, Comp_EName, Tax_Number, CompID, BranchID) VALUES (1, N'', N'', N'', 1, 1);
@@ -2746,9 +2753,10 @@ INSERT INTO OrderType (No, ADesc, EDesc) VALUES (1, N'سفري', N'Takeaway'), (
 -- (the delivery report) and 6 the company's managers (signed in at every branch).
 INSERT INTO UserGroups (UserGroup_ID, UserGroup_ADesc, UserGroup_EDesc, CompID, BranchID) VALUES (1, N'مدير', N'Admin', 1, 1), (2, N'كاشير', N'Cashier', 1, 1),
  (5, N'سائق', N'Driver', 1, 1), (6, N'مدير الشركة', N'Company manager', 1, 1);
+-- The first user's dates are days: the user card's date boxes take none later than today.
 INSERT INTO Users (Users_ID, User_Login_Name, User_Full_Name, User_Pw, User_Group_No, User_Status, Language_ID, Phone_No, Email_Address, Address,
     User_Birthdate, Hired_Date, img_Path, EndShift, CompID, BranchID)
-VALUES (1, N'admin', N'Admin', N'1', 1, 1, 1, N'', N'', N'', GETDATE(), GETDATE(), N'', 0, 1, 1);
+VALUES (1, N'admin', N'Admin', N'1', 1, 1, 1, N'', N'', N'', CAST(GETDATE() AS date), CAST(GETDATE() AS date), N'', 0, 1, 1);
 INSERT INTO UserPremissions (User_ID, CompID, BranchID, AllowOpenCash, AllowStaffOperation, AllowSampleOperation, AllowReturnProductOperation,
     AllowWastedOperation, AllowDiscounOperation, AllowPrintInvoice, AllowPremissionsEdit, AllowPremissionDelete, AllowPremissionAdd,
     AllowReceiptVouchaers, AllowAddNewItem, AllowPrintProforma, AllowChangePrice, AllowEDitPriceCustomer, AllowChangeSalePrice, ChangeTotal,
@@ -2760,6 +2768,11 @@ INSERT INTO UserPremissions (User_ID, CompID, BranchID, AllowOpenCash, AllowStaf
 VALUES (1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 0, N'100',
     N'', N'', N'', N'', N'', N'', N'', N'', N'', N'', N'', N'', N'', N'', N'', N'', N'0', 0);
 INSERT INTO Customers (Cust_ID, Cust_Name, Cust_Grp_No, Cust_Status_No, CompID, BranchID, Register_Date) VALUES (1, N'Cash customer', 1, 1, 1, 1, GETDATE());
+-- The customers that the code reserves: 2 the offer customer (its sales are saved as the cash
+-- customer's), 1000000 the EBT customer and 10000001 the Visa customer (a card sale of the cash
+-- customer). The customer card numbers a new customer after the highest below 1000000.
+INSERT INTO Customers (Cust_ID, Cust_Name, Cust_Grp_No, Cust_Status_No, CompID, BranchID, Register_Date) VALUES
+ (2, N'offer', 1, 1, 1, 1, GETDATE()), (1000000, N'EBT customer', 1, 1, 1, 1, GETDATE()), (10000001, N'Visa customer', 1, 1, 1, 1, GETDATE());
 INSERT INTO CustomersGroups (Cust_Group_ID, Cust_Group_Name, Cust_Group_NameEng, Cust_Group_Status, Cust_Group_Discount, CompID, BranchID) VALUES (1, N'عام', N'General', 1, 0, 1, 1);
 INSERT INTO CustomersGroups_Status (CustGrp_Status_ID, CustGrp_Status_Desc, CompID, BranchID) VALUES (1, N'Active', 1, 1), (2, N'Inactive', 1, 1);
 INSERT INTO Stores (Store_ID, Store_AName, Store_EName, SalesStore, PurchasesStore, BranchNo, BranchID, CompID) VALUES (1, N'المخزن الرئيسي', N'Main store', 1, 1, 1, 1, 1);
@@ -4545,8 +4558,8 @@ BEGIN
     ORDER BY pt.Pymnt_Type_ID;
 END
 GO
--- Customer statement: invoices (debit) and receipt vouchers (credit) in date order; the second
--- result is the balance brought forward.
+-- Customer statement: invoices (debit) and receipt vouchers (credit) in date order, whole days from
+-- the first date to the last (vouchers keep their time); the second result is the balance brought forward.
 CREATE PROCEDURE [dbo].[SP_StatmentOfAccount]
     @Customer_No int = NULL, @FromDate datetime = NULL, @ToDate datetime = NULL, @BranchNo int = -1, @lang int = 0, @AllPaymentTypes bit = 1
 AS
@@ -4558,11 +4571,11 @@ BEGIN
     UNION ALL
     SELECT 2, v.Receipt_Voucher_ID, v.Receipt_Voucher_Date, v.Statment, v.Statment, CAST(0 AS float), v.Receipt_Voucher_Val
     FROM Receipt_Vouchers v
-    WHERE v.Receipt_From = @Customer_No AND v.Receipt_Voucher_Date BETWEEN @FromDate AND @ToDate AND (@BranchNo = -1 OR v.BranchID = @BranchNo)
+    WHERE v.Receipt_From = @Customer_No AND CAST(v.Receipt_Voucher_Date AS date) BETWEEN CAST(@FromDate AS date) AND CAST(@ToDate AS date) AND (@BranchNo = -1 OR v.BranchID = @BranchNo)
     ORDER BY DocDate, vType;
     SELECT ISNULL((SELECT SUM(m.Paid_Value) FROM MasterInvoice m WHERE m.Customer_No = @Customer_No AND m.Sell_Date < CAST(@FromDate AS date)
                    AND (@BranchNo = -1 OR m.Branch_No = @BranchNo) AND (@AllPaymentTypes = 1 OR m.payment_type_No = 7)), 0)
-         - ISNULL((SELECT SUM(v.Receipt_Voucher_Val) FROM Receipt_Vouchers v WHERE v.Receipt_From = @Customer_No AND v.Receipt_Voucher_Date < @FromDate
+         - ISNULL((SELECT SUM(v.Receipt_Voucher_Val) FROM Receipt_Vouchers v WHERE v.Receipt_From = @Customer_No AND v.Receipt_Voucher_Date < CAST(@FromDate AS date)
                    AND (@BranchNo = -1 OR v.BranchID = @BranchNo)), 0) AS OpeningBalance;
 END
 GO
