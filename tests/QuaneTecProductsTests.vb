@@ -106,4 +106,52 @@ Public Class QuaneTecProductsTests
               End Sub)
         Assert.Equal({"Tea", "Green tea"}, names.ToArray())
     End Sub
+    ' An item found on the card by its barcode is changed there and keeps its new price (behind the
+    ' licence check, which sends an unlicensed till to the payment window first): the card asks
+    ' to confirm the change, and Yes is pressed.
+    <Fact>
+    Public Sub ItemFoundOnTheCardIsChanged()
+        Category(706, 7061, "Honey")
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_Cat_No, P_SubCat_No, P_Unit_No, P_Tax, P_Price1, P_Cost, P_IsActive, CompID, BranchID) VALUES ('7060001', '7060001', 'Honey', 'Honey', 706, 7061, 1, 1, 3, 2, 1, 1, 1)")
+        OnSta(Sub()
+                  Using card As New frm_Products
+                      card.Show()
+                      CallPrivate(card, "GetProductInformations", "7060001", "", True)
+                      card.btn_StripUpdate.PerformClick()
+                      card.txtp_Price1.Text = "3.25"
+                      Dim tm As New System.Windows.Forms.Timer With {.Interval = 100}
+                      AddHandler tm.Tick, Sub()
+                                              For Each f As Form In Application.OpenForms
+                                                  If f.GetType().Name = "MessageBoxForm" Then tm.Stop() : f.Controls.OfType(Of Button)().First(Function(b) b.Text.Contains("Yes")).PerformClick() : Exit For
+                                              Next
+                                          End Sub
+                      tm.Start()
+                      CallPrivate(card, "UpdateRecord", True)
+                  End Using
+              End Sub)
+        Assert.Equal(3.25, CDbl(db.Scalar("SELECT P_Price1 FROM Products WHERE P_Barcode = '7060001'")))
+    End Sub
+    ' With no scale settings the scale export lists the weighed items (class 21 barcodes) but asks
+    ' for an export path instead of writing.
+    <Fact>
+    Public Sub ScaleExportWithoutSettingsAsksForThePath()
+        Category(707, 7071, "Cheese")
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_Cat_No, P_SubCat_No, P_Unit_No, P_Tax, P_Price1, P_Discount, IsScale, CompID, BranchID) VALUES ('2170001', '2170001', 'Feta', 'Feta', 707, 7071, 1, 1, 6, 0, 1, 1, 1)")
+        Dim message As String = Nothing, listed As Integer
+        OnSta(Sub()
+                  Using card As New frm_Products
+                      card.Show()
+                      card.TabControlProducts.SelectedTab = card.TabP_ScaleItems
+                      card.btn_Filter.PerformClick()
+                      listed = CType(card.gvScaleItem.DataSource, DataTable).Select("P_Barcode = '2170001'").Length
+                      WhenOpen(Of frm_Msg)(Sub(m)
+                                               message = m.lbl_Msg.Text
+                                               m.Close()
+                                           End Sub)
+                      card.btnExportScaleItems.PerformClick()
+                  End Using
+              End Sub)
+        Assert.Equal(1, listed)
+        Assert.Equal("Postingnotcomplitepleaseselectpathfromsettings", message)
+    End Sub
 End Class

@@ -24,8 +24,8 @@ Partial Public Class frm_Products
         Dim TwoPaths As String
         Dim HideFirstRow As Boolean
 
-        ' Any failure reading the settings is ignored. ScaleModel then stays 0, so the Case 0
-        ' branch runs with whatever paths were set before the failure.
+        ' A failure reading the settings of a scale type that has them is ignored. ScaleModel then
+        ' stays 0, so the Case 0 branch runs with whatever paths were set before the failure.
         Try
             dtScale = Scales.SelectScaleSettings_ByID(IIf(cmbScaleType.SelectedValue Is Nothing, 21, cmbScaleType.SelectedValue))
             ScaleModel = dtScale.Rows(0)("ScaleModel").ToString
@@ -46,14 +46,20 @@ Partial Public Class frm_Products
                 TwoPaths = filePath
             End If
         Catch ex As Exception
-
+            ' Without settings for the scale type there is no path to write to.
+            If dtScale Is Nothing OrElse dtScale.Rows.Count = 0 Then
+                Call New frm_Msg(ChangeMessages("Postingnotcomplitepleaseselectpathfromsettings"), False, 0).ShowDialog()
+                Exit Sub
+            End If
         End Try
 
         ' A ScaleModel outside 0 to 6 writes nothing.
         Select Case ScaleModel
 
             Case 0 'Pos
-
+                ' As in the other models, a file that can't be written (a wrong export path in the scale
+                ' settings) ends in the message that asks for one.
+                Try
                 Dim BigCatID As Integer
 
                 If CB_MainCat.Checked = True Then
@@ -238,8 +244,6 @@ Partial Public Class frm_Products
                     End If
 
                 End If
-
-                Try
 
                     Try
 

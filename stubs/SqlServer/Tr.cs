@@ -250,7 +250,12 @@ public class Tr
     static bool DateLike(string s) => Fn.TryDate(s, 0, out _) && !double.TryParse(s, out _);
     bool DateConst(ScalarExpression e) => e is StringLiteral s && DateLike(s.Value) || e is VariableReference v && S.VarValue(v.Name) is string vs && DateLike(vs);
     static bool BoolLit(ScalarExpression e) => e is StringLiteral s && (s.Value.Equals("true", StringComparison.OrdinalIgnoreCase) || s.Value.Equals("false", StringComparison.OrdinalIgnoreCase));
+    // A number compared with the text of LEFT or RIGHT is compared as a number: SQL Server converts the text (int ranks above nvarchar).
+    static bool NumLit(ScalarExpression e) => e is IntegerLiteral || e is NumericLiteral;
+    static bool LeftRight(ScalarExpression e) => e is LeftFunctionCall || e is RightFunctionCall ||
+        e is FunctionCall f && (f.FunctionName.Value.Equals("LEFT", StringComparison.OrdinalIgnoreCase) || f.FunctionName.Value.Equals("RIGHT", StringComparison.OrdinalIgnoreCase));
     string Cmp(ScalarExpression a, string op, ScalarExpression b) =>
+        NumLit(a) && LeftRight(b) || LeftRight(a) && NumLit(b) ? $"CAST({E(a)} AS NUMERIC) {op} CAST({E(b)} AS NUMERIC)" :
         (DateConst(a) && !DateConst(b)) || (DateConst(b) && !DateConst(a)) || BoolLit(a) != BoolLit(b) ? $"tsql_cmp({E(a)}, {E(b)}) {op} 0" : $"{E(a)} {op} {E(b)}";
     public string B(BooleanExpression b)
     {
