@@ -60,4 +60,35 @@ Public Class QuaneTecFrontOfficeTests
         Assert.Equal(10.0, CDbl(db.Scalar("SELECT SUM(Qty * Sell_Price) FROM SlaveInv WHERE Ptoducts_Desc = N'Sage'")))
         Assert.Equal(8.0, CDbl(db.Scalar("SELECT P_Current_Qnty FROM Products WHERE P_Barcode = N'9201'")))
     End Sub
+
+    ' An order held on a table picked from the free tables comes back from the held tables and is
+    ' paid in cash: the invoice is saved and the table is free again.
+    <Fact>
+    Public Sub OrderHeldOnATableIsRecalledAndPaid()
+        File.WriteAllText(Path.Combine(db.Folder, "water.txt"), "0")
+        ' The company and branch of the held lines, as the login sets them.
+        POSBuissnes.PrintCrystalReport.r_CompID = 1
+        POSBuissnes.PrintCrystalReport.r_BranchID = 1
+        db.Scalar("INSERT INTO SubCategories (Sub_Cat_ID, Sub_Cat_ADesc, Sub_Cat_EDesc, Cat_No, IsVisible, IsCombo, CompID, BranchID) VALUES (94, N'Grill', N'Grill', 1, 1, 0, 1, 1)")
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_SubCat_No, P_Cat_No, P_Unit_No, P_Tax, P_Price1, P_Cost, P_Current_Qnty, P_IsActive, P_IsVisible, CompID, BranchID) VALUES (N'9401', N'9401', N'Kofta', N'Kofta', 94, 1, 1, 1, 7, 3, 10, 1, 1, 1, 1)")
+        Screens.OnSta(Sub()
+                          Using frm As New frmFrontOffice
+                              frm.dtCashier = UserData.SelectUserInformations_ByIDAndPassword(1, "1", 1, 1).Tables(0)
+                              frm.Show()
+                              frm.tbBarCode.Text = "9401"
+                              frm.AddProductToGVByBarcode(False)
+                              Screens.WhenOpen(Of frm_HoldTablesInsert)(Sub(p) p.flpHoldTables.Controls.OfType(Of Button).First(Function(b) CInt(b.Tag) = 7).PerformClick())
+                              frm.btn_Hold.PerformClick()
+                              Assert.Equal(0, frm.nformationOFOrdersGV.Rows.Count)
+                              Screens.WhenOpen(Of frm_HoldTablesRetrieval)(Sub(r) Screens.Press(r, "H7"))
+                              frm.btn_Hold.PerformClick()
+                              Assert.Equal("Kofta", frm.nformationOFOrdersGV.Rows(0).Cells("Col_Column1").Value)
+                              Screens.WhenOpen(Of frmPayment2)(Sub(p) Screens.Press(p, "BtnCash", "btnDone"))
+                              frm.btn_Total.PerformClick()
+                              Assert.Equal(0, frm.nformationOFOrdersGV.Rows.Count)
+                          End Using
+                      End Sub)
+        Assert.Equal(7.0, CDbl(db.Scalar("SELECT SUM(Qty * Sell_Price) FROM SlaveInv WHERE Ptoducts_Desc = N'Kofta'")))
+        Assert.False(CBool(db.Scalar("SELECT Hold_Status FROM Hold_Table WHERE Hold_Number = 7")))
+    End Sub
 End Class

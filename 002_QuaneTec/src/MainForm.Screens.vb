@@ -174,7 +174,7 @@
     End Sub
 
     Private Sub البيعToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles البيعToolStripMenuItem.Click
-        ShowChild(New NewRestMain)
+        btnInvoice_Click(sender, e)
     End Sub
 
     Private Sub التذكيراتToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles التذكيراتToolStripMenuItem.Click

@@ -1418,11 +1418,6 @@ CREATE TABLE [dbo].[ScaleSettings] (
     [ScaleWeight] bit NULL DEFAULT 0
 );
 GO
-CREATE TABLE [dbo].[ScreenPoints] (
-    [Point_id] int NULL DEFAULT 0,
-    [Screen_id] int NULL DEFAULT 0
-);
-GO
 -- frm_ScreensSettings fills its grid from columns 0 to 9 by ordinal (ScreenForm 4, ScreenActive 5, Position5 9).
 CREATE TABLE [dbo].[Screens] (
     [ScreenNo] int NULL DEFAULT 0,
@@ -1437,6 +1432,12 @@ CREATE TABLE [dbo].[Screens] (
     [Position5] nvarchar(255) NULL,
     [Point] int NULL DEFAULT 0
 );
+GO
+-- The point of each screen, as frm_ScreensSettings saves it (Screens.Point); the order screens
+-- that a point opens are read through it (ScreensSettingsDA.GetScreensActivation).
+CREATE VIEW [dbo].[ScreenPoints]
+AS
+SELECT Point AS Point_id, ScreenNo AS Screen_id FROM Screens
 GO
 CREATE TABLE [dbo].[ScreensTransactions] (
     [Branch_id] int NULL DEFAULT 0,
@@ -1737,16 +1738,18 @@ CREATE TABLE [dbo].[SlaveStaffMeals] (
     [User_ID] int NULL DEFAULT 0
 );
 GO
+-- A held line is written without its company (InvoiceDataAcces.AddNew_SlaveWTable) and read back
+-- for company 1 (Get_SlaveTable).
 CREATE TABLE [dbo].[SlaveTable] (
     [BranchID] int NULL DEFAULT 0,
-    [CompID] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 1,
     [CurrentCarOdometer] nvarchar(255) NULL,
     [Cust_CarNumber] nvarchar(50) NULL,
     [CustomerID] int NULL DEFAULT 0,
     [CustomerName] nvarchar(255) NULL,
     [Discount_Per] float NULL DEFAULT 0,
     [IndexRow] int NULL DEFAULT 0,
-    [isFamilyCombo] nvarchar(255) NULL,
+    [isFamilyCombo] bit NULL DEFAULT 0,
     [Item_Barcode] nvarchar(50) NULL,
     [Item_Cost] float NULL DEFAULT 0,
     [Item_ID] int NULL DEFAULT 0,
@@ -2737,7 +2740,17 @@ INSERT INTO PaymentsTypes (Pymnt_Type_ID, ADesc, EDesc) VALUES
  (5, N'شيك', N'Cheque'), (6, N'قسيمة هدية', N'Gift'), (7, N'آجل', N'Credit'), (8, N'متعدد', N'Multi'),
  (9, N'معفى من الضريبة', N'Tax Free'), (10, N'أمريكان إكسبريس', N'American Express'), (11, N'قسائم الغذاء', N'Food Stamp'),
  (12, N'ديسكفر', N'Discover Card'), (13, N'نقاط', N'Points');
-INSERT INTO OrderType (No, ADesc, EDesc) VALUES (1, N'سفري', N'Takeaway'), (2, N'طلب من السيارة', N'Drive Thru'), (3, N'توصيل', N'Delivery'), (4, N'طلب إلكتروني', N'API');
+-- Order_Type_No as the payment screens save it (enmOrderType) and the order screens and delivery reports read it.
+INSERT INTO OrderType (No, ADesc, EDesc) VALUES (1, N'سفري', N'Takeaway'), (2, N'توصيل', N'Delivery'), (3, N'صالة', N'Dine in'), (4, N'طلب إلكتروني', N'API');
+-- The restaurant's tables 1 to 20 (Hold_Table, numbers under 300), free: the hold picker offers the
+-- free ones, holding an order takes its table and paying the order frees it again.
+DECLARE @TableNo int;
+SET @TableNo = 1;
+WHILE @TableNo <= 20
+BEGIN
+    INSERT INTO Hold_Table (Hold_Number, SortedNo, Hold_Status, btnPrintProfoma, CompID, BranchID, BranchNo) VALUES (@TableNo, @TableNo, 0, 0, 1, 1, 1);
+    SET @TableNo = @TableNo + 1;
+END
 -- The user card selects the third group of the branch when it opens; 5 are the delivery drivers
 -- (the delivery report) and 6 the company's managers (signed in at every branch).
 INSERT INTO UserGroups (UserGroup_ID, UserGroup_ADesc, UserGroup_EDesc, CompID, BranchID) VALUES (1, N'مدير', N'Admin', 1, 1), (2, N'كاشير', N'Cashier', 1, 1),
@@ -2769,11 +2782,13 @@ INSERT INTO PriceType (Price_ID, PriceDecAr, PriceDecEn) VALUES (1, N'سعر 1',
 INSERT INTO PurchaseType (TypeID, PurchaseDescAr, PurchaseDescEn) VALUES (1, N'نقدي', N'Cash'), (2, N'آجل', N'Credit');
 INSERT INTO TransType (Trans_ID, Trans_ADesc, Trans_EDesc) VALUES (1, N'شراء', N'Purchase'), (2, N'مرتجع شراء', N'Purchase return');
 -- The order screens are only read and updated (ScreensSettingsDA, frm_OrderSecreen*): one row per
--- screen form, switched off until frm_ScreensSettings turns it on for a point.
-INSERT INTO Screens (ScreenNo, ScreenDesc, ScreenForm, ScreenActive, ScreenX, ScreenY, DisplayOrderNo) VALUES
- (1, N'Screen 1', N'frm_OrderSecreen1X', 0, N'0', N'0', 0), (2, N'Screen 2', N'frm_OrderSecreen2', 0, N'0', N'0', 0),
- (3, N'Screen 3', N'frm_OrderSecreen3', 0, N'0', N'0', 0), (4, N'Screen 4', N'frm_OrderSecreen4X', 0, N'0', N'0', 0),
- (5, N'Screen 5', N'frm_OrderSecreen5X', 0, N'0', N'0', 0), (6, N'Screen 6', N'frm_OrderSecreen6X', 0, N'0', N'0', 0);
+-- screen form of point 1, switched off until frm_ScreensSettings turns it on; each screen's Next,
+-- Prev and Position keys are keys of its combos that no other screen holds (Save takes no empty one).
+INSERT INTO Screens (ScreenNo, ScreenDesc, ScreenForm, ScreenActive, ScreenX, ScreenY, DisplayOrderNo, MoveNext, MovePrev, Position5, Point) VALUES
+ (1, N'Screen 1', N'frm_OrderSecreen1X', 0, N'0', N'0', 0, N'Add', N'Subtract', N'Multiply', 1), (2, N'Screen 2', N'frm_OrderSecreen2', 0, N'0', N'0', 0, N'NumPad1', N'NumPad2', N'NumPad3', 1),
+ (3, N'Screen 3', N'frm_OrderSecreen3', 0, N'0', N'0', 0, N'NumPad4', N'NumPad5', N'NumPad6', 1), (4, N'Screen 4', N'frm_OrderSecreen4X', 0, N'0', N'0', 0, N'NumPad7', N'NumPad8', N'NumPad9', 1),
+ (5, N'Screen 5', N'frm_OrderSecreen5X', 0, N'0', N'0', 0, N'MediaNextTrack', N'MediaPreviousTrack', N'MediaPlayPause', 1),
+ (6, N'Screen 6', N'frm_OrderSecreen6X', 0, N'0', N'0', 0, N'VolumeUp', N'VolumeDown', N'MediaStop', 1);
 INSERT INTO MasterWS_Type (MasterWS_ID, Desc_Arabic, Desc_English) VALUES (1, N'تالف', N'Wasted'), (2, N'عينة', N'Sample');
 GO
 

@@ -255,6 +255,8 @@ Partial Public Class frmFrontOffice
 
         ' Runs after both Try blocks, whatever they caught.
         VisibleBtn(Me, MdiParent)
+        ' A cashier's screen, opened by the login in place of the main window, brings the login back.
+        If Not Modal AndAlso e.CloseReason = CloseReason.UserClosing Then frm_Login.Show()
 
     End Sub
 

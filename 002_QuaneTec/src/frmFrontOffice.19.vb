@@ -505,6 +505,8 @@ Partial Public Class frmFrontOffice
                             Catch ex As Exception
                             End Try
                         End Using
+                    Case 5
+                        Me.Close()
                     Case 6
                         Try
 

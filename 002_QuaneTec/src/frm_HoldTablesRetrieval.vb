@@ -128,7 +128,9 @@ Public Class frm_HoldTablesRetrieval
 
             End If
 
-            ' Disposing closes the form and returns control to the caller.
+            ' Disposing closes the form and returns control to the caller; under Mono the dialog is
+            ' closed first, or the sales screen behind it stays disabled.
+            Me.Close()
             Me.Dispose()
 
         Catch ex As Exception

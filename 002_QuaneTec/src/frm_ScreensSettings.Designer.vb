@@ -37,6 +37,7 @@ Partial Class frm_ScreensSettings
         Me.Col_Prev = New System.Windows.Forms.DataGridViewComboBoxColumn()
         Me.Col_Position = New System.Windows.Forms.DataGridViewComboBoxColumn()
         Me.Col_Active = New System.Windows.Forms.DataGridViewCheckBoxColumn()
+        Me.Col_PointName = New System.Windows.Forms.DataGridViewComboBoxColumn()
         CType(Me.GV_ScreensSettings, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.TableLayoutPanel1.SuspendLayout()
         Me.SuspendLayout()
@@ -47,7 +48,7 @@ Partial Class frm_ScreensSettings
         Me.GV_ScreensSettings.AllowUserToAddRows = False
         Me.GV_ScreensSettings.AllowUserToDeleteRows = False
         Me.GV_ScreensSettings.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.GV_ScreensSettings.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Col_ScreenNo, Me.lbl_ScreenForm, Me.Col_ScreenDesc, Me.Col_ScreenPosX, Me.Col_ScreenPosY, Me.Col_Next, Me.Col_Prev, Me.Col_Position, Me.Col_Active})
+        Me.GV_ScreensSettings.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Col_ScreenNo, Me.lbl_ScreenForm, Me.Col_ScreenDesc, Me.Col_ScreenPosX, Me.Col_ScreenPosY, Me.Col_Next, Me.Col_Prev, Me.Col_Position, Me.Col_Active, Me.Col_PointName})
         Me.GV_ScreensSettings.Name = "GV_ScreensSettings"
         Me.GV_ScreensSettings.ShowRowErrors = False
         '
@@ -132,6 +133,11 @@ Partial Class frm_ScreensSettings
         resources.ApplyResources(Me.Col_Active, "Col_Active")
         Me.Col_Active.Name = "Col_Active"
         '
+        'Col_PointName
+        '
+        resources.ApplyResources(Me.Col_PointName, "Col_PointName")
+        Me.Col_PointName.Name = "Col_PointName"
+        '
         'frm_ScreensSettings
         '
         resources.ApplyResources(Me, "$this")
@@ -157,4 +163,5 @@ Partial Class frm_ScreensSettings
     Friend WithEvents Col_Prev As System.Windows.Forms.DataGridViewComboBoxColumn
     Friend WithEvents Col_Position As System.Windows.Forms.DataGridViewComboBoxColumn
     Friend WithEvents Col_Active As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents Col_PointName As System.Windows.Forms.DataGridViewComboBoxColumn
 End Class

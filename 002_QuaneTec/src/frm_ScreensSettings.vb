@@ -47,6 +47,9 @@ Public Class frm_ScreensSettings
             Exit Sub
         End Try
 
+        Col_PointName.DataSource = Dt_Points
+        Col_PointName.DisplayMember = If(InterfaceLanguage = InterfaceArabic, "Point_AName", "Point_EName")
+        Col_PointName.ValueMember = "Point_ID"
         If dt.Rows.Count > 0 Then
 
 
@@ -66,6 +69,7 @@ Public Class frm_ScreensSettings
                 ' Active is stored as text and converted with CBool. An empty or non-Boolean value
                 ' throws here.
                 GV_ScreensSettings.Item(8, i).Value = CBool(dt.Rows(i)(5).ToString)
+                GV_ScreensSettings.Item(9, i).Value = dt.Rows(i)(10).ToString
             Next
         End If
         ' In auto-repair mode the form is moved to the top edge, overriding the centring above. X

@@ -54,12 +54,17 @@ Public Class Hold_Table_DataAcces
         Return Fill("SELECT ISNULL(MAX(Hold_Number), 300) + 1 AS TabelNumber FROM Hold_Table WHERE Hold_Number > 300")
     End Function
 
-    ''' <summary>Open holds with customer and total; an empty name takes all.</summary>
+    ''' <summary>
+    ''' Every table, free (Hold_Status 0) or held (1), with the held order's customer, total, and its
+    ''' last order-screen note and status; an empty name takes all.
+    ''' </summary>
     Public Function Get_HoldTable(ByVal CustName As String) As DataTable
-        Return Fill("SELECT Hold_Table.Hold_Number, Hold_Table.Hold_Status, Hold_Table.HoldTime, Hold_Table.CasheerNo, Hold_Table.Cust_CarNumber, Customers.Cust_Name AS CustomerName, " &
-                    "(SELECT SUM(Qty * Sell_Price) FROM SlaveTable WHERE SlaveTable.Table_No = Hold_Table.Hold_Number) AS SumTotal " &
+        Return Fill("SELECT Hold_Table.Hold_Number, Hold_Table.Hold_Status, Hold_Table.SortedNo, Hold_Table.btnPrintProfoma, Hold_Table.HoldTime, Hold_Table.CasheerNo, Hold_Table.Cust_CarNumber, Customers.Cust_Name AS CustomerName, " &
+                    "(SELECT SUM(Qty * Sell_Price) FROM SlaveTable WHERE SlaveTable.Table_No = Hold_Table.Hold_Number) AS SumTotal, " &
+                    "ISNULL((SELECT TOP 1 Notes FROM ScreensTransactions WHERE Table_No = Hold_Table.Hold_Number ORDER BY trans_id DESC), '') AS OrderNotes, " &
+                    "ISNULL((SELECT TOP 1 OrderStatus FROM ScreensTransactions WHERE Table_No = Hold_Table.Hold_Number ORDER BY trans_id DESC), '') AS OrderStatus " &
                     "FROM Hold_Table LEFT JOIN Customers ON Customers.Cust_ID = Hold_Table.CustomerID " &
-                    "WHERE Hold_Table.Hold_Status = 0 AND (@CustName = '' OR Customers.Cust_Name = @CustName) ORDER BY Hold_Table.Hold_Number",
+                    "WHERE (@CustName = '' OR Customers.Cust_Name = @CustName) ORDER BY Hold_Table.SortedNo",
                     "@CustName", If(CustName, ""))
     End Function
 
