@@ -1242,7 +1242,9 @@ CREATE TABLE [dbo].[Points_Informations] (
     [LastBackUp] nvarchar(255) NULL,
     [LastInv] date NULL,
     [Outlet_ID] nvarchar(255) NULL,
-    [SearchItems] nvarchar(255) NULL
+    [SearchItems] nvarchar(255) NULL,
+    -- 1 shows the contracts menu on this point's main window (MainForm.GetPointInfo).
+    [Contract] int NULL DEFAULT 1
 );
 GO
 CREATE TABLE [dbo].[PreMasterInvoice] (
@@ -1546,6 +1548,10 @@ CREATE TABLE [dbo].[SettingAccount] (
     [VtRinv] int NULL DEFAULT 0,
     [VtRP] int NULL DEFAULT 0
 );
+GO
+-- Branch 1's accounts: the supplier card reads its Suppliers account (SupplierNewData.GetSuppAccSetting),
+-- the accounting screen (AccountSetting) sets them.
+INSERT INTO SettingAccount (BranchNo) VALUES (1);
 GO
 CREATE TABLE [dbo].[SettingsProgram] (
     [PointNumber] int NULL DEFAULT 0,
@@ -2713,6 +2719,11 @@ BEGIN
 END
 -- The gift-voucher validity (114) and the return period (130) are day counts of 1 to 365.
 UPDATE SettingsProgram SET Status = N'1' WHERE ID IN (114, 130);
+-- Setting 45's password is the open-cash password of the point; empty is none (the sales screen
+-- asks for it when it is not empty).
+UPDATE SettingsProgram SET Password = N'' WHERE ID = 45;
+-- Setting 25 prints the invoice (setting 13, the wizard's "print invoice now") with each order.
+UPDATE SettingsProgram SET Status = N'1' WHERE ID = 25;
 -- Company 1, which the wizard's company step updates and the reports join to their rows; its name
 -- and tax number are read as text before the branch (A_SharedClass.Get_CompanyInfo).
 INSERT INTO Company_Informations (Comp_ID, Comp_AName, Comp_EName, Tax_Number, CompID, BranchID) VALUES (1, N'', N'', N'', 1, 1);
@@ -2755,9 +2766,10 @@ END
 -- (the delivery report) and 6 the company's managers (signed in at every branch).
 INSERT INTO UserGroups (UserGroup_ID, UserGroup_ADesc, UserGroup_EDesc, CompID, BranchID) VALUES (1, N'مدير', N'Admin', 1, 1), (2, N'كاشير', N'Cashier', 1, 1),
  (5, N'سائق', N'Driver', 1, 1), (6, N'مدير الشركة', N'Company manager', 1, 1);
+-- The first user's dates are days: the user card's date boxes take none later than today.
 INSERT INTO Users (Users_ID, User_Login_Name, User_Full_Name, User_Pw, User_Group_No, User_Status, Language_ID, Phone_No, Email_Address, Address,
     User_Birthdate, Hired_Date, img_Path, EndShift, CompID, BranchID)
-VALUES (1, N'admin', N'Admin', N'1', 1, 1, 1, N'', N'', N'', GETDATE(), GETDATE(), N'', 0, 1, 1);
+VALUES (1, N'admin', N'Admin', N'1', 1, 1, 1, N'', N'', N'', CAST(GETDATE() AS date), CAST(GETDATE() AS date), N'', 0, 1, 1);
 INSERT INTO UserPremissions (User_ID, CompID, BranchID, AllowOpenCash, AllowStaffOperation, AllowSampleOperation, AllowReturnProductOperation,
     AllowWastedOperation, AllowDiscounOperation, AllowPrintInvoice, AllowPremissionsEdit, AllowPremissionDelete, AllowPremissionAdd,
     AllowReceiptVouchaers, AllowAddNewItem, AllowPrintProforma, AllowChangePrice, AllowEDitPriceCustomer, AllowChangeSalePrice, ChangeTotal,
@@ -2769,6 +2781,11 @@ INSERT INTO UserPremissions (User_ID, CompID, BranchID, AllowOpenCash, AllowStaf
 VALUES (1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 0, N'100',
     N'', N'', N'', N'', N'', N'', N'', N'', N'', N'', N'', N'', N'', N'', N'', N'', N'0', 0);
 INSERT INTO Customers (Cust_ID, Cust_Name, Cust_Grp_No, Cust_Status_No, CompID, BranchID, Register_Date) VALUES (1, N'Cash customer', 1, 1, 1, 1, GETDATE());
+-- The customers that the code reserves: 2 the offer customer (its sales are saved as the cash
+-- customer's), 1000000 the EBT customer and 10000001 the Visa customer (a card sale of the cash
+-- customer). The customer card numbers a new customer after the highest below 1000000.
+INSERT INTO Customers (Cust_ID, Cust_Name, Cust_Grp_No, Cust_Status_No, CompID, BranchID, Register_Date) VALUES
+ (2, N'offer', 1, 1, 1, 1, GETDATE()), (1000000, N'EBT customer', 1, 1, 1, 1, GETDATE()), (10000001, N'Visa customer', 1, 1, 1, 1, GETDATE());
 INSERT INTO CustomersGroups (Cust_Group_ID, Cust_Group_Name, Cust_Group_NameEng, Cust_Group_Status, Cust_Group_Discount, CompID, BranchID) VALUES (1, N'عام', N'General', 1, 0, 1, 1);
 INSERT INTO CustomersGroups_Status (CustGrp_Status_ID, CustGrp_Status_Desc, CompID, BranchID) VALUES (1, N'Active', 1, 1), (2, N'Inactive', 1, 1);
 INSERT INTO Stores (Store_ID, Store_AName, Store_EName, SalesStore, PurchasesStore, BranchNo, BranchID, CompID) VALUES (1, N'المخزن الرئيسي', N'Main store', 1, 1, 1, 1, 1);
@@ -2848,7 +2865,7 @@ CREATE PROCEDURE [dbo].[SP_GetLastSrl_Unit]
     @UnitID int OUTPUT
 AS
 BEGIN
-    SELECT @UnitID = ISNULL(MAX(Unit_ID), 0) + 1 FROM [Units];
+    SELECT @UnitID = ISNULL(MAX(Unit_ID), 0) FROM [Units];
     SELECT @UnitID;
 END
 
@@ -2923,7 +2940,7 @@ CREATE PROCEDURE [dbo].[SP_GetLastSrl_MainCategory]
     @BranchID int = NULL
 AS
 BEGIN
-    SELECT @CatID = ISNULL(MAX(Cat_ID), 0) + 1 FROM [MainCategories] WHERE CompID = @CompID AND BranchID = @BranchID;
+    SELECT @CatID = ISNULL(MAX(Cat_ID), 0) FROM [MainCategories] WHERE CompID = @CompID AND BranchID = @BranchID;
     SELECT @CatID;
 END
 
@@ -3575,7 +3592,7 @@ CREATE PROCEDURE [dbo].[SP_GetLastSrl_Crrency]
     @CurID int OUTPUT
 AS
 BEGIN
-    SELECT @CurID = ISNULL(MAX(Cur_ID), 0) + 1 FROM [Currency];
+    SELECT @CurID = ISNULL(MAX(Cur_ID), 0) FROM [Currency];
     SELECT @CurID;
 END
 
@@ -3584,7 +3601,7 @@ CREATE PROCEDURE [dbo].[SP_GetLastSrl_Crrency2]
     @CurID int OUTPUT
 AS
 BEGIN
-    SELECT @CurID = ISNULL(MAX(CurrencyID), 0) + 1 FROM CurrencySetting;
+    SELECT @CurID = ISNULL(MAX(CurrencyID), 0) FROM CurrencySetting;
     SELECT @CurID;
 END
 
@@ -3613,8 +3630,8 @@ AS
 BEGIN
     IF EXISTS (SELECT 1 FROM [Stores] WHERE Store_AName = @StoreAName AND CompID = @CompID AND BranchNo = @BranchNo)
         RETURN -1;
-    INSERT INTO [Stores] (Store_ID, Store_AName, Store_EName, Store_Address, Store_Phone1, Store_Phone2, Store_Notes, SalesStore, PurchasesStore, CostAccount, CompID, BranchNo)
-    VALUES (@StoreID, @StoreAName, @StoreEName, @StoreAddress, @StorePhone1, @StorePhone2, @StoreNotes, @SalesStore, @PurchasesStore, @CostAccount, @CompID, @BranchNo);
+    INSERT INTO [Stores] (Store_ID, Store_AName, Store_EName, Store_Address, Store_Phone1, Store_Phone2, Store_Notes, SalesStore, PurchasesStore, CostAccount, CompID, BranchNo, BranchID)
+    VALUES (@StoreID, @StoreAName, @StoreEName, @StoreAddress, @StorePhone1, @StorePhone2, @StoreNotes, @SalesStore, @PurchasesStore, @CostAccount, @CompID, @BranchNo, @BranchNo);
     RETURN 1;
 END
 
@@ -3674,7 +3691,7 @@ CREATE PROCEDURE [dbo].[SP_GetLastSrl_Store]
     @BranchID int
 AS
 BEGIN
-    SELECT @StoreID = ISNULL(MAX(Store_ID), 0) + 1 FROM Stores WHERE CompID = @CompID AND BranchNo = @BranchID;
+    SELECT @StoreID = ISNULL(MAX(Store_ID), 0) FROM Stores WHERE CompID = @CompID AND BranchNo = @BranchID;
     SELECT @StoreID;
 END
 
@@ -4110,7 +4127,7 @@ GO
 CREATE PROCEDURE [dbo].[SP_GetLastSrl_SubCategory] @subCatID int = NULL OUTPUT, @CompID int = NULL, @BranchID int = NULL
 AS
 BEGIN
-    SELECT @subCatID = ISNULL(MAX(Sub_Cat_ID), 0) + 1 FROM SubCategories WHERE CompID = @CompID AND BranchID = @BranchID;
+    SELECT @subCatID = ISNULL(MAX(Sub_Cat_ID), 0) FROM SubCategories WHERE CompID = @CompID AND BranchID = @BranchID;
     SELECT @subCatID;
 END
 GO
@@ -4223,7 +4240,8 @@ BEGIN
     END
 END
 GO
--- Taxes (TaxData): @Type Select / SelectIsVisable / Insert (RETURN -1 duplicate name, 0 saved) / Update.
+-- Taxes (TaxData): @Type Select / SelectIsVisable / GetTax (by ID) / GetLastSrTax (the last number) /
+-- Insert (RETURN -1 duplicate name, 0 saved) / Update.
 CREATE PROCEDURE [dbo].[SP_SelectAll_TaxValues]
     @Type nvarchar(50) = NULL, @Tax_ID int = NULL, @TaxARDesc nvarchar(255) = NULL, @TAXEnDesc nvarchar(255) = NULL,
     @Tax_Value float = NULL, @CBISActive bit = NULL
@@ -4233,7 +4251,7 @@ BEGIN
     BEGIN
         IF EXISTS (SELECT 1 FROM Tax WHERE TaxARDesc = @TaxARDesc) RETURN -1;
         INSERT INTO Tax (Tax_ID, TaxARDesc, TAXEnDesc, Tax_Value, NORSANIAActive)
-        SELECT ISNULL(MAX(Tax_ID), 0) + 1, @TaxARDesc, @TAXEnDesc, @Tax_Value, @CBISActive FROM Tax;
+        VALUES (@Tax_ID, @TaxARDesc, @TAXEnDesc, @Tax_Value, @CBISActive);
         RETURN 0;
     END
     IF @Type = N'Update'
@@ -4245,6 +4263,10 @@ BEGIN
     -- FillTaxValueCombos reads the ID and the rate (the shown text the card's prices use) by position.
     IF @Type = N'SelectIsVisable'
         SELECT Tax_ID, Tax_Value, TaxARDesc, TAXEnDesc, NORSANIAActive FROM Tax WHERE NORSANIAActive = 1 ORDER BY Tax_ID;
+    ELSE IF @Type = N'GetTax'
+        SELECT * FROM Tax WHERE Tax_ID = @Tax_ID;
+    ELSE IF @Type = N'GetLastSrTax'
+        SELECT ISNULL(MAX(Tax_ID), 0) FROM Tax;
     ELSE
         SELECT * FROM Tax ORDER BY Tax_ID;
     RETURN 0;
@@ -4551,8 +4573,8 @@ BEGIN
     ORDER BY pt.Pymnt_Type_ID;
 END
 GO
--- Customer statement: invoices (debit) and receipt vouchers (credit) in date order; the second
--- result is the balance brought forward.
+-- Customer statement: invoices (debit) and receipt vouchers (credit) in date order, whole days from
+-- the first date to the last (vouchers keep their time); the second result is the balance brought forward.
 CREATE PROCEDURE [dbo].[SP_StatmentOfAccount]
     @Customer_No int = NULL, @FromDate datetime = NULL, @ToDate datetime = NULL, @BranchNo int = -1, @lang int = 0, @AllPaymentTypes bit = 1
 AS
@@ -4564,11 +4586,11 @@ BEGIN
     UNION ALL
     SELECT 2, v.Receipt_Voucher_ID, v.Receipt_Voucher_Date, v.Statment, v.Statment, CAST(0 AS float), v.Receipt_Voucher_Val
     FROM Receipt_Vouchers v
-    WHERE v.Receipt_From = @Customer_No AND v.Receipt_Voucher_Date BETWEEN @FromDate AND @ToDate AND (@BranchNo = -1 OR v.BranchID = @BranchNo)
+    WHERE v.Receipt_From = @Customer_No AND CAST(v.Receipt_Voucher_Date AS date) BETWEEN CAST(@FromDate AS date) AND CAST(@ToDate AS date) AND (@BranchNo = -1 OR v.BranchID = @BranchNo)
     ORDER BY DocDate, vType;
     SELECT ISNULL((SELECT SUM(m.Paid_Value) FROM MasterInvoice m WHERE m.Customer_No = @Customer_No AND m.Sell_Date < CAST(@FromDate AS date)
                    AND (@BranchNo = -1 OR m.Branch_No = @BranchNo) AND (@AllPaymentTypes = 1 OR m.payment_type_No = 7)), 0)
-         - ISNULL((SELECT SUM(v.Receipt_Voucher_Val) FROM Receipt_Vouchers v WHERE v.Receipt_From = @Customer_No AND v.Receipt_Voucher_Date < @FromDate
+         - ISNULL((SELECT SUM(v.Receipt_Voucher_Val) FROM Receipt_Vouchers v WHERE v.Receipt_From = @Customer_No AND v.Receipt_Voucher_Date < CAST(@FromDate AS date)
                    AND (@BranchNo = -1 OR v.BranchID = @BranchNo)), 0) AS OpeningBalance;
 END
 GO
