@@ -179,7 +179,7 @@
     End Sub
 
     Private Sub البيعToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles البيعToolStripMenuItem.Click
-        ShowChild(New NewRestMain)
+        btnInvoice_Click(sender, e)
     End Sub
 
     Private Sub التذكيراتToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles التذكيراتToolStripMenuItem.Click
@@ -348,7 +348,7 @@
         If e.KeyCode = Keys.Back Then
             keyDownStrting = ""
         Else
-            keyDownStrting &= Convert.ToChar(e.KeyValue)
+            keyDownStrting &= Convert.ToChar(e.KeyCode)
         End If
         If keyDownStrting.Trim.ToUpper = Branchs.SetDatabaseConnection Or keyDownStrting.Trim.ToUpper = Branchs.SetDatabaseConnection2 Then
             keyDownStrting = ""
