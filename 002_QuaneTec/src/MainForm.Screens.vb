@@ -101,6 +101,18 @@
         ShowChild(New frm_ExpensesType)
     End Sub
 
+    Private Sub EnterExpenses_Click(sender As Object, e As EventArgs) Handles EnterExpenses.Click
+        ShowChild(New frm_Expenses)
+    End Sub
+
+    Private Sub تقاريرالمصاريفToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles تقاريرالمصاريفToolStripMenuItem.Click
+        ShowChild(New frm_ExpensesRep)
+    End Sub
+
+    Private Sub معاملتحويلالموادToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles معاملتحويلالموادToolStripMenuItem.Click
+        ShowChild(New frm_UnitConvertion)
+    End Sub
+
     Private Sub GiftVoucherMenuItem_Click(sender As Object, e As EventArgs) Handles GiftVoucherMenuItem.Click
         ShowChild(New frm_Giftvoucher)
     End Sub
@@ -125,6 +137,10 @@
         ShowChild(New frm_BarcodePrint)
     End Sub
 
+    Private Sub ScaleSettingsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ScaleSettingsToolStripMenuItem.Click
+        ShowChild(New frm_ScaleSettings)
+    End Sub
+
     Private Sub SetupScreenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SetupScreenToolStripMenuItem.Click
         ShowChild(New Frm_SetUpTools)
     End Sub
@@ -135,6 +151,10 @@
 
     Private Sub ToolStripMenuItem_Rental_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem_Rental.Click
         ShowChild(New frm_Rental)
+    End Sub
+
+    Private Sub ToolStripMenuItemمعلوماتالفروع_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItemمعلوماتالفروع.Click
+        ShowChild(New frm_Branch)
     End Sub
 
     Private Sub TransferBranchsMenuItem_Click(sender As Object, e As EventArgs) Handles TransferBranchsMenuItem.Click

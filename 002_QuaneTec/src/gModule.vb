@@ -34,9 +34,9 @@ Module gModule
     End Sub
     Public Sub FillExpensesTypeCombos(ByVal cmb As ComboBox)
 
-        Dim dt As DataTable = POSBuissnes.ExpenseType.GetAll_ExpenseTypeInformations
+        Dim dt As DataTable = POSBuissnes.ExpenseType.SelectAllActive_ExpenseTypeInformations
         cmb.DataSource = dt
-        cmb.ValueMember = dt.Columns(0).ToString
+        cmb.ValueMember = "ExpType_ID"
         cmb.DisplayMember = dt.Columns(1).ToString
     End Sub
 

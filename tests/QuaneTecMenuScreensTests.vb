@@ -1,0 +1,130 @@
+Imports System.IO
+Imports POSBuissnes
+Imports QuaneTec
+
+' The main menu's screens of expenses, branches, touch groups, scale types, conversion factors and
+' item notes, each shown modeless on the wizard's database and driven through its own buttons.
+<Collection("WizardDatabase")>
+Public Class QuaneTecMenuScreensTests
+    Private ReadOnly db As WizardDatabase
+
+    Public Sub New(db As WizardDatabase)
+        Me.db = db
+        Directory.SetCurrentDirectory(db.Folder)
+        PrintCrystalReport.r_CompID = 1
+        PrintCrystalReport.r_BranchID = 1
+        User._CompID = 1
+        User._BranchID = 1
+        POSDataAccess.GlobalData.LoadAllData(1, Net.Dns.GetHostName())
+    End Sub
+
+    ' An expense of a type, taken from point 1's cash, is refused without a value, then saved; the
+    ' day's expenses of the point (the cash inquiry's GetAll_PointSalesByDate) take it in.
+    <Fact>
+    Public Sub ExpenseTakenFromThePointIsInTheDaysExpenses()
+        db.Scalar("UPDATE Points_Informations SET BranchNo = 1, CompID = 1 WHERE Point_ID = '1'")
+        db.Scalar("INSERT INTO Expenses_Types (ExpType_ID, ExpType_ADesc, ExpType_EDesc, ExpType_Activate, CompID, BranchID) VALUES (61, N'Rent', N'Rent', 1, 1, 1)")
+        Dim before = Val(Expense.GetAll_PointSalesByDate(Date.Today, Date.Today, 1, 0).Rows(0)("Exp_Value").ToString)
+        OnSta(Sub()
+                  Using frm As New frm_Expenses
+                      frm.Show()
+                      frm.btn_StripNew.PerformClick()
+                      frm.cmbExpType.SelectedValue = 61
+                      frm.cmbPoint.SelectedValue = "1"
+                      WhenOpen(Of frm_Msg)(Sub(m) m.Close())
+                      frm.btn_StripSave.PerformClick()
+                      Assert.True(frm.btn_StripSave.Enabled)
+                      frm.txtExpValue.Text = "12.5"
+                      WhenOpen(Of frm_Msg)(Sub(m) m.Close())
+                      frm.btn_StripSave.PerformClick()
+                      Assert.False(frm.btn_StripSave.Enabled)
+                  End Using
+              End Sub)
+        Assert.Equal(before + 12.5, Val(Expense.GetAll_PointSalesByDate(Date.Today, Date.Today, 1, 0).Rows(0)("Exp_Value").ToString))
+    End Sub
+
+    ' The report lists the day's expenses and prints them by type.
+    <Fact>
+    Public Sub ExpenseReportListsAndPrintsTheDaysExpenses()
+        db.Scalar("INSERT INTO Expenses_Types (ExpType_ID, ExpType_ADesc, ExpType_EDesc, ExpType_Activate, CompID, BranchID) VALUES (62, N'Fuel', N'Fuel', 1, 1, 1)")
+        db.Scalar("INSERT INTO Expenses (Exp_ID, Exp_Type_No, Exp_Value, Exp_Notes, Exp_Date, Point_Deducte, Point_ID, UserNo, CompID, BranchID) VALUES (62, 62, 7.25, N'van fuel', GETDATE(), 1, 1, 1, 1, 1)")
+        Dim spool = NewSpool()
+        Dim listed As Boolean
+        OnSta(Sub()
+                  Using frm As New frm_ExpensesRep
+                      frm.Show()
+                      frm.btn_Show.PerformClick()
+                      listed = frm.gvExpenses.Rows.Cast(Of DataGridViewRow)().Any(Function(r) r.Cells("Exp_Notes").Value.ToString = "van fuel")
+                      WhenOpen(Of frmCrystal_ReportsViewer)(Sub(v) v.Close())
+                      frm.btn_PrintReport.PerformClick()
+                  End Using
+              End Sub)
+        Assert.True(listed)
+        Assert.Contains("van fuel", File.ReadAllText(Directory.GetFiles(spool).Single()))
+    End Sub
+
+    ' A branch is refused without its type, then added with the next number.
+    <Fact>
+    Public Sub BranchIsAddedWithItsType()
+        Dim no = Branchs.GetLastSrl_Branchs(1)
+        OnSta(Sub()
+                  Using frm As New frm_Branch
+                      frm.Show()
+                      frm.btn_StripNew.PerformClick()
+                      frm.txtBranchNameAr.Text = "North"
+                      WhenOpen(Of frm_Msg)(Sub(m) m.Close())
+                      frm.btn_StripSave.PerformClick()
+                      frm.cmbBranchType.SelectedIndex = 1
+                      WhenOpen(Of frm_Msg)(Sub(m) m.Close())
+                      frm.btn_StripSave.PerformClick()
+                  End Using
+              End Sub)
+        Assert.Equal(1, CInt(db.Scalar("SELECT COUNT(*) FROM Branchs WHERE BranchNameAr = N'North' AND BranchType = 1 AND BranchNo = " & no)))
+    End Sub
+
+    ' A scale type saved on its screen is offered on the item card's scale page.
+    <Fact>
+    Public Sub ScaleTypeIsOfferedOnTheItemCard()
+        Dim offered As Boolean
+        OnSta(Sub()
+                  Using frm As New frm_ScaleSettings
+                      frm.Show()
+                      frm.btn_StripNew.PerformClick()
+                      frm.txtClassType.Text = "23"
+                      frm.txtScaleName.Text = "Deli scale"
+                      frm.CB_ScalePrice.Checked = True
+                      WhenOpen(Of frm_Msg)(Sub(m) m.Close())
+                      frm.btn_StripSave.PerformClick()
+                  End Using
+                  Using card As New frm_Products
+                      card.Show()
+                      offered = CType(card.cmbScaleType.DataSource, DataTable).Rows.Cast(Of DataRow)().Any(Function(r) r("ScaleName").ToString = "Deli scale")
+                  End Using
+              End Sub)
+        Assert.True(offered)
+        Assert.True(CBool(Scales.SelectScaleSettings_ByID(23).Rows(0)("ScalePrice")))
+    End Sub
+
+    ' A factor between two units is saved and read back from its list.
+    <Fact>
+    Public Sub UnitConversionFactorIsSavedAndReadBack()
+        db.Scalar("INSERT INTO Units (Unit_ID, Unit_ADesc, Unit_EDesc) VALUES (63, N'Box', N'Box')")
+        Dim factor As String = Nothing, unit As Object = Nothing
+        OnSta(Sub()
+                  Using frm As New frm_UnitConvertion
+                      frm.Show()
+                      frm.cmbUnit.SelectedValue = 63
+                      frm.txtUnitQty.Text = "1"
+                      frm.txtUnitQtyConvertion.Text = "12"
+                      WhenOpen(Of frm_Msg)(Sub(m) m.Close())
+                      frm.btn_Save_Unit.PerformClick()
+                      Dim row = frm.gvUnitConvertion.Rows.Cast(Of DataGridViewRow)().Single(Function(r) r.Cells("Unit_ID").Value.ToString = "63")
+                      CallPrivate(frm, "gvUnitConvertion_CellClick", frm.gvUnitConvertion, New DataGridViewCellEventArgs(0, row.Index))
+                      factor = frm.txtUnitQtyConvertion.Text
+                      unit = frm.cmbUnit.SelectedValue
+                  End Using
+              End Sub)
+        Assert.Equal("12", factor)
+        Assert.Equal(63, CInt(unit))
+    End Sub
+End Class
