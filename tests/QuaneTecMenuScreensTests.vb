@@ -18,6 +18,21 @@ Public Class QuaneTecMenuScreensTests
         POSDataAccess.GlobalData.LoadAllData(1, Net.Dns.GetHostName())
     End Sub
 
+    Private Sub Item(ByVal id As String, ByVal name As String, ByVal subCat As Integer, ByVal price As Double)
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_SubCat_No, P_Cat_No, P_Unit_No, P_Tax, P_Price1, P_Price2, P_Cost, P_Current_Qnty, P_IsActive, P_IsVisible, CompID, BranchID) " &
+                  "VALUES (N'" & id & "', N'" & id & "', N'" & name & "', N'" & name & "', " & subCat & ", 1, 1, 1, " & price & ", 0, 1, 50, 1, 1, 1, 1)")
+    End Sub
+
+    Private Sub SubGroup(ByVal id As Integer, ByVal isCombo As Integer)
+        db.Scalar("INSERT INTO SubCategories (Sub_Cat_ID, Sub_Cat_ADesc, Sub_Cat_EDesc, Cat_No, MainCategory_ID, IsVisible, IsCombo, CompID, BranchID) VALUES (" & id & ", N'G" & id & "', N'G" & id & "', 1, 1, 1, " & isCombo & ", 1, 1)")
+    End Sub
+
+    Private Function SalesScreen() As frmFrontOffice
+        Dim frm As New frmFrontOffice With {.dtCashier = POSDataAccess.UserData.SelectUserInformations_ByIDAndPassword(1, "1", 1, 1).Tables(0)}
+        frm.Show()
+        Return frm
+    End Function
+
     ' An expense of a type, taken from point 1's cash, is refused without a value, then saved; the
     ' day's expenses of the point (the cash inquiry's GetAll_PointSalesByDate) take it in.
     <Fact>
@@ -80,6 +95,42 @@ Public Class QuaneTecMenuScreensTests
                   End Using
               End Sub)
         Assert.Equal(1, CInt(db.Scalar("SELECT COUNT(*) FROM Branchs WHERE BranchNameAr = N'North' AND BranchType = 1 AND BranchNo = " & no)))
+    End Sub
+
+    ' A touch group made under a touch (combo) sub group takes two items, and the sales screen's
+    ' button of that sub group lists them.
+    <Fact>
+    Public Sub TouchGroupItemsAreListedByTheSalesScreensGroupButton()
+        SubGroup(64, 1)
+        SubGroup(65, 0)
+        Item("6501", "Tea", 65, 1)
+        Item("6502", "Cake", 65, 2)
+        Dim listed As String() = Nothing
+        OnSta(Sub()
+                  Using groups As New frm_ShortcutGroup
+                      groups.Show()
+                      groups.txtComboId.Text = "64"
+                      groups.txtNameA.Text = "Tea time"
+                      groups.cmbSubCat.SelectedValue = 64
+                      WhenOpen(Of frm_Msg)(Sub(m) m.Close())
+                      groups.btn_Add.PerformClick()
+                  End Using
+                  Using items As New frm_ShortcutItems
+                      items.Show()
+                      items.cmbShortcutGroup.SelectedValue = 64
+                      items.cmbSubCat.SelectedValue = 65
+                      items.txtQty.Text = "1"
+                      For Each id In {"6501", "6502"}
+                          items.cmbProduct.SelectedValue = id
+                          items.btn_Add.PerformClick()
+                      Next
+                  End Using
+                  Using frm = SalesScreen()
+                      CType(frm.groupItemPNL.Controls("64"), Button).PerformClick()
+                      listed = frm.itemOfGroupPNL.Controls.Cast(Of Control)().Select(Function(c) c.Name).OrderBy(Function(n) n).ToArray()
+                  End Using
+              End Sub)
+        Assert.Equal({"btn6501", "btn6502"}, listed)
     End Sub
 
     ' A scale type saved on its screen is offered on the item card's scale page.

@@ -225,6 +225,10 @@
         ShowChild(New frm_ShortcutGroup)
     End Sub
 
+    Private Sub إضافةموادلمجموعاتاللمسToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles إضافةموادلمجموعاتاللمسToolStripMenuItem.Click
+        ShowChild(New frm_ShortcutItems)
+    End Sub
+
     Private Sub الموادالبديلةToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles الموادالبديلةToolStripMenuItem.Click
         ShowChild(New frm_AlternativeProducts)
     End Sub

@@ -4087,9 +4087,10 @@ CREATE PROCEDURE [dbo].[SP_Select_SubCategoryInformations_ByMainCatID] @CompID i
 AS
 BEGIN
     -- The ID and the two names come first: FillSubCategoryCombo and the product tree read them by position.
+    -- SelectAll_SubCategoryInformations passes no @CatNo: all the sub groups.
     SELECT Sub_Cat_ID, Sub_Cat_ADesc, Sub_Cat_EDesc, Cat_No, MainCategory_ID, Cat_EDesc, IsCombo, IsVisible, IsVisibleInPurchases, Sub_Cat_Image,
            Sub_Cat_Printer, Secondary_Printer, NumberOfPrint, ScreenNo, ShowOrderType, FromTime, ToTime, CompID, BranchID
-    FROM SubCategories WHERE MainCategory_ID = @CatNo AND CompID = @CompID AND BranchID = @BranchID ORDER BY Sub_Cat_ID;
+    FROM SubCategories WHERE (MainCategory_ID = @CatNo OR @CatNo IS NULL) AND CompID = @CompID AND BranchID = @BranchID ORDER BY Sub_Cat_ID;
 END
 GO
 CREATE PROCEDURE [dbo].[SP_GetLastSrl_SubCategory] @subCatID int = NULL OUTPUT, @CompID int = NULL, @BranchID int = NULL

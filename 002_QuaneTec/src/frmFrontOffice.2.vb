@@ -9,7 +9,7 @@ Partial Public Class frmFrontOffice
 
     ''' <summary>
     ''' One button per visible group, right to left, six to a row; a click lists the group's items
-    ''' (DynamicButtonGroup_Click). Combo groups get no click handler.
+    ''' (DynamicButtonGroup_Click); a touch-group (combo) group's click lists its touch groups' items.
     ''' </summary>
     Private Sub CreateGroupAndAddToPanel()
         Dim resTable As DataTable = POSBuissnes.Rest.dtGetGroupOfItems(LocalBranchNo, CompID)
@@ -41,11 +41,36 @@ Partial Public Class frmFrontOffice
             lb.Location = New System.Drawing.Point(n.Left, n.Top + 61)
             If Not resTable.Rows(i)("IsCombo") Then
                 AddHandler n.Click, AddressOf DynamicButtonGroup_Click
+            Else
+                AddHandler n.Click, AddressOf DynamicButtonComboGroup_Click
             End If
             groupItemPNL.Controls.Add(n)
             groupItemPNL.Controls.Add(lb)
         Next
         ComboNameForFlaver = ""
+    End Sub
+
+    ''' <summary>
+    ''' The items put in the group's touch groups (frm_ShortcutItems), in their order, one button
+    ''' each that adds the item as its group's item button does.
+    ''' </summary>
+    Private Sub DynamicButtonComboGroup_Click(sender As Object, e As EventArgs)
+        ButtonGroupID = CType(sender, Button).Name
+        oReset = New POSBuissnes.Rest
+        itemOfGroupPNL.Controls.Clear()
+        Dim i As Integer = 0
+        ' The data layer hands back one shared table, so the touch groups are copied before their items are read.
+        For Each combo As DataRow In oReset.dtGetItemsOfCombo(ButtonGroupID).Copy.Rows
+            For Each item As DataRow In oReset.dtGetItemsInformationOfCombo(combo("Combo_Id")).Copy.Rows
+                Dim b As New Button With {.Name = "btn" & item("P_ID"), .Size = New System.Drawing.Size(105, 75), .TabStop = False,
+                    .Text = item(If(InterfaceLanguage = InterfaceArabic, "P_ADesc", "P_EDesc")).ToString,
+                    .Location = New System.Drawing.Point(itemOfGroupPNL.Width - 135 - 110 * (i Mod 5), 3 + 80 * (i \ 5))}
+                AddHandler b.Click, AddressOf DynamicButtonItems_Click
+                itemOfGroupPNL.Controls.Add(b)
+                i += 1
+            Next
+        Next
+        tbBarCode.Focus()
     End Sub
 
     Private Sub CreateItemOfGroupAndAddToPanel()
