@@ -178,4 +178,41 @@ Public Class QuaneTecMenuScreensTests
         Assert.Equal("12", factor)
         Assert.Equal(63, CInt(unit))
     End Sub
+
+    ' Two notes of an item, one with a price: the sales screen's flavour picker offers them when the
+    ' item's button is pressed, and the chosen one's price is added to the item's line.
+    <Fact>
+    Public Sub ItemNoteWithAPriceIsAddedToTheItemsLine()
+        SubGroup(66, 0)
+        Item("6601", "Burger", 66, 4)
+        Dim price As Double
+        OnSta(Sub()
+                  Using frm As New frm_ProductNote
+                      frm.Show()
+                      frm.cmbSubCat.SelectedValue = 66
+                      frm.cmbProduct.SelectedValue = "6601"
+                      For Each note In {"Extra cheese|0.5", "No onion|0"}
+                          frm.btn_StripNew.PerformClick()
+                          frm.txtFlavName.Text = note.Split("|"c)(0)
+                          frm.txtFlavPrice.Text = note.Split("|"c)(1)
+                          WhenOpen(Of frm_Msg)(Sub(m) m.Close())
+                          frm.btn_StripSave.PerformClick()
+                      Next
+                  End Using
+                  Using sales = SalesScreen()
+                      CType(sales.groupItemPNL.Controls("66"), Button).PerformClick()
+                      WhenOpen(Of frm_Flavors)(Sub(f)
+                                                   Descendants(f.flpFlavors).OfType(Of CheckBox)().Single(Function(c) c.Text = "Extra cheese").Checked = True
+                                                   Press(f, "btn_Save")
+                                               End Sub)
+                      CType(sales.itemOfGroupPNL.Controls("btn6601"), Button).PerformClick()
+                      price = CDbl(sales.nformationOFOrdersGV.Rows(0).Cells("Col_Column2").Value)
+                  End Using
+              End Sub)
+        Assert.Equal(4.5, price)
+    End Sub
+
+    Private Function Descendants(ByVal c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control)().SelectMany(Function(k) {k}.Concat(Descendants(k)))
+    End Function
 End Class

@@ -237,6 +237,10 @@
         ShowChild(New frm_RelatedMaterialOfProduct2)
     End Sub
 
+    Private Sub ملاحظاتالموادToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ملاحظاتالموادToolStripMenuItem.Click
+        ShowChild(New frm_ProductNote)
+    End Sub
+
     Private Sub بطاقاتالائتمانToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles بطاقاتالائتمانToolStripMenuItem.Click
         ShowChild(New frm_SalesCard)
     End Sub

@@ -341,15 +341,26 @@ Partial Public Class frmFrontOffice
     End Sub
 
     ''' <summary>
-    ''' Opens the sizes and flavours of the item and adds the chosen one.
+    ''' Opens the sizes and flavours of the item and adds the chosen one: the line takes the
+    ''' picker's name, and the chosen flavours' prices on top of the item's price.
     ''' </summary>
     Private Sub GetTheFlavorsItemSize(ByVal ItemID As Object)
         modGame.nProductID = ItemID
+        ' The picker adds the flavours' prices to this base, so its total is theirs alone.
+        dMaxDiscountForSelectedItem = 0
         Using Frm_x As New frm_Flavors()
             Frm_x.ShowDialog()
             If Frm_x.bIsSaveClick AndAlso Frm_x.sNewBarcode <> "" Then
                 tbBarCode.Text = Frm_x.sNewBarcode
                 AddProductToGVByBarcode(False)
+                Dim row As DataRow = dtsAllTable.Tables(0).Rows(SelectedRowIndex)
+                Dim extra As Double = Val(Frm_x.TotalFlavors)
+                row("ItemName") = Frm_x.sNewName
+                row("SalePrice") += extra / (1 + row("Tax"))
+                row("UnitPriceWithTDS") += extra
+                row("TaxV") += row("Quantity") * (extra - extra / (1 + row("Tax")))
+                row("TotalPrice") += row("Quantity") * extra
+                MoneyRequired()
             End If
         End Using
     End Sub

@@ -226,6 +226,7 @@ Public Class frm_Flavors
 
             ' The price is shown to three decimals, so 2.32 displays as 2.320.
             Dim PriceLabel As New Label With {
+                .Name = $"lbl[{row("F_Layer")}][{row("F_ID")}]",
                 .Text = AdjustedPrice.ToString("0.000"),
                 .AutoSize = True,
                 .BackColor = Color.FromArgb(180, Color.White),
@@ -593,6 +594,7 @@ Public Class frm_Flavors
             End Try
 
             Dim PriceLabel As New Label With {
+            .Name = $"lbl[{row("F_Layer")}][{row("F_ID")}]",
             .Text = AdjustedPrice.ToString("0.000"),
             .AutoSize = True,
             .BackColor = Color.FromArgb(180, Color.White),
@@ -890,6 +892,8 @@ Public Class frm_Flavors
             Next
         End If
 
+        ' The checked flavours' prices make the total that DoneSave hands back (ReadTheCheckInformation).
+        ReadTheCheckInformation()
         ' 🧩 بناء النكهة المختارة
         lblNewName.Text = ""
 
@@ -1098,7 +1102,7 @@ Public Class frm_Flavors
                                     cbx.FlatStyle = FlatStyle.System
                                     Result = Result & "-" & cbx.Text
 
-                                    For Each ctrlLabel In ToDo.Controls
+                                    For Each ctrlLabel In cbx.Controls
 
                                         Dim lblctrl As Control = DirectCast(ctrlLabel, Control)
 

@@ -695,7 +695,7 @@ public class Session
         }
         finally { frame = old; noCount = oldNoCount; T.Out.SetLength(mark); }
     }
-    public string TableFunction(string name, List<string> args)
+    public string TableFunction(string name, List<string> args, Tr caller = null)
     {
         var def = ObjDef(name) ?? throw new SqlError(208, $"Invalid object name '{name}'.");
         var f = Parsed<FunctionStatementBody>(def);
@@ -707,7 +707,7 @@ public class Session
         }
         // multi-statement function: run it now into a temp table
         var tv = (TableValuedFunctionReturnType)f.ReturnType;
-        var vals = args.Select(a => Scalar(a, null)).ToList();
+        var vals = args.Select(a => Scalar(a, caller)).ToList(); // the arguments may name the caller's variables
         var old = Enter(true); var mark = T.Out.Length;
         try
         {

@@ -110,7 +110,7 @@ public class Tr
             case UnqualifiedJoin u: return Table(u.FirstTableReference) + (u.UnqualifiedJoinType == UnqualifiedJoinType.CrossJoin ? " CROSS JOIN " : u.UnqualifiedJoinType == UnqualifiedJoinType.OuterApply ? " LEFT JOIN " : " JOIN ") + Table(u.SecondTableReference) + (u.UnqualifiedJoinType == UnqualifiedJoinType.OuterApply ? " ON 1" : "");
             case QueryDerivedTable d: return "(" + Query(d.QueryExpression) + ")" + Alias(d);
             case JoinParenthesisTableReference p: return "(" + Table(p.Join) + ")";
-            case SchemaObjectFunctionTableReference f: return "(" + S.TableFunction(f.SchemaObject.BaseIdentifier.Value, f.Parameters.Select(E).ToList()) + ")" + (f.Alias != null ? Alias(f) : " AS " + Q(f.SchemaObject.BaseIdentifier.Value));
+            case SchemaObjectFunctionTableReference f: return "(" + S.TableFunction(f.SchemaObject.BaseIdentifier.Value, f.Parameters.Select(E).ToList(), this) + ")" + (f.Alias != null ? Alias(f) : " AS " + Q(f.SchemaObject.BaseIdentifier.Value));
             case VariableTableReference v: return Q(v.Variable.Name) + Alias(v);
             case InlineDerivedTable i:
                 return "(SELECT " + string.Join(", ", i.RowValues[0].ColumnValues.Select((c, k) => E(c) + " AS " + Q(i.Columns.Count > k ? i.Columns[k].Value : "c" + k)))
