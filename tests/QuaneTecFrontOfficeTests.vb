@@ -98,4 +98,20 @@ Public Class QuaneTecFrontOfficeTests
         Assert.Contains("Mint tea", receipt)
         Assert.Contains("3.25", receipt)
     End Sub
+
+    ' The close cash (the sales screen's GetCashBox, frmReceiptCash) counts today's cash invoice of
+    ' the cashier's point: a sale of 32.50 raises the cash to hand over by 32.50.
+    <Fact>
+    Public Sub CloseCashCountsTheCashTakenToday()
+        Dim cash = Function()
+                       Dim box As Double = 0
+                       Screens.OnSta(Sub() box = CDbl(GetType(frmReceiptCash).GetMethod("GetCashBox", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(New frmReceiptCash, Nothing)))
+                       Return box
+                   End Function
+        Dim before = cash()
+        db.Scalar("INSERT INTO MasterInvoice (Invoice_No, Sell_Date, Sell_Time, Cashier_No, Customer_No, Paid_Value, point_No, Branch_No, Company_No, payment_type_No, CardType) VALUES (9481, '" & Date.Today.ToString("yyyy-MM-dd") & "', '" & Date.Now.ToString("yyyy-MM-dd HH:mm:ss") & "', 1, 1, 32.5, 1, 1, 1, 1, NULL)")
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, CompID, BranchID) VALUES (N'9481', N'9481', N'Lemonade', N'Lemonade', 1, 1)")
+        db.Scalar("INSERT INTO SlaveInv (Inv_No, POSNo, BranchNo, IndexRow, Item_Barcode, Qty, Sell_Price, Tax_Per, Discount_Per) VALUES (9481, 1, 1, 1, N'9481', 1, 32.5, 0, 0)")
+        Assert.Equal(before + 32.5, cash(), 2)
+    End Sub
 End Class

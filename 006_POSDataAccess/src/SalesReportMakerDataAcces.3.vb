@@ -156,8 +156,9 @@ INNER JOIN CustomersGroups ON Customers.Cust_Grp_No = CustomersGroups.Cust_Group
         Cmd.CommandText &= " And (MasterInvoice.Branch_No= @BranchID or @BranchID =-1 )"
         Cmd.Parameters.AddWithValue("@BranchID", BranchID)
 
-        ' Only True adds a filter; False does not limit the result to non-bypassed invoices.
-        If Bypass Then
+        ' Only True adds a filter; False does not limit the result to non-bypassed invoices, and
+        ' neither does -1, the callers' "any" (the cash box of frmReceiptCash).
+        If TypeOf Bypass Is Boolean AndAlso Bypass Then
             Cmd.CommandText &= " And (MasterInvoice.Bypass= @Bypass)"
             Cmd.Parameters.AddWithValue("@Bypass", Bypass)
         End If
