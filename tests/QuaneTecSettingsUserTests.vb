@@ -85,9 +85,62 @@ Public Class QuaneTecSettingsUserTests
         Assert.False(CBool(CType(POSDataAccess.ProgramSettingsDataAcces.GetAllSettings(1, 1, 1), String())(137)))
     End Sub
 
+    ' Two groups made on the user groups' card with New, their names typed and Save, are kept under
+    ' the numbers that New showed: the last group's plus one, then the next.
+    <Fact>
+    Public Sub UserGroupsMadeWithNewAreSavedUnderTheNumbersNewGave()
+        Dim ids As New List(Of Integer)
+        OnSta(Sub()
+                  Using card As New frm_UserGroups
+                      card.Show()
+                      For Each name In {"Waiters", "Kitchen"}
+                          card.btn_StripNew.PerformClick()
+                          ids.Add(CInt(card.txtUserGroupID.Text))
+                          card.txtUserGroupADesc.Text = name
+                          card.txtUserGroupEDesc.Text = name & " staff"
+                          WhenOpen(Of frm_Msg)(Sub(m) m.Close())
+                          card.btn_StripSave.PerformClick()
+                      Next
+                  End Using
+              End Sub)
+        Assert.Equal(ids(0) + 1, ids(1))
+        Assert.Equal(ids(1), CInt(db.Scalar("SELECT MAX(UserGroup_ID) FROM UserGroups")))
+        Assert.Equal("Waiters staff", db.Scalar("SELECT UserGroup_EDesc FROM UserGroups WHERE UserGroup_ID = " & ids(0)))
+        Assert.Equal("Kitchen staff", db.Scalar("SELECT UserGroup_EDesc FROM UserGroups WHERE UserGroup_ID = " & ids(1)))
+    End Sub
+
+    ' The point, currency and maintenance tabs' Save buttons keep what the screen shows again when
+    ' it next opens: the computer's kind and the waiters' switch (Tos.txt, water.txt), the point's
+    ' call centre, rental, the point's currency and the maintenance slips' choices.
+    <Fact>
+    Public Sub PointCurrencyAndMaintenanceTabsSaveWhatTheScreenShowsAgain()
+        db.Scalar("INSERT INTO CurrencySetting (CurrencyID, CurrencyCode, EnglishCurrencyName) VALUES (2, N'USD', N'Dollar')")
+        File.WriteAllText(Path.Combine(db.Folder, "water.txt"), "0")
+        OnSettings(Sub(s)
+                       s.RB_CashPoint.Checked = True
+                       s.CB_Watter2.Checked = True
+                       s.CB_CallCenter.Checked = True
+                       s.CB_Rent.Checked = True
+                       s.cboCurrency.SelectedValue = 2
+                       s.Cmb_MReports.SelectedIndex = 1
+                       s.Cmb_MCustLanguage.SelectedIndex = 1
+                       For Each save In {s.btn_Save, s.btn_Save5, s.Btn_MSave}
+                           s.integrationTab.SelectedTab = CType(save.Parent, TabPage)
+                           WhenOpen(Of frm_Msg)(Sub(m) m.Close())
+                           save.PerformClick()
+                       Next
+                   End Sub)
+        OnSettings(Sub(s)
+                       Assert.Equal({True, True, True, True}, {s.RB_CashPoint.Checked, s.CB_Watter2.Checked, s.CB_CallCenter.Checked, s.CB_Rent.Checked})
+                       Assert.Equal(2, CInt(s.cboCurrency.SelectedValue))
+                       Assert.Equal({1, 0, 1}, {s.Cmb_MReports.SelectedIndex, s.Cmb_MCustReports.SelectedIndex, s.Cmb_MCustLanguage.SelectedIndex})
+                   End Sub)
+        File.WriteAllText(Path.Combine(db.Folder, "water.txt"), "0")
+    End Sub
+
     ' The settings screen as the main window opens it, with the files that Load reads beside CS.txt.
     Private Sub OnSettings(act As Action(Of frm_ProgramSettings))
-        File.WriteAllText(Path.Combine(db.Folder, "water.txt"), "0")
+        If Not File.Exists(Path.Combine(db.Folder, "water.txt")) Then File.WriteAllText(Path.Combine(db.Folder, "water.txt"), "0")
         OnSta(Sub()
                   Using settings As New frm_ProgramSettings
                       settings.Show()

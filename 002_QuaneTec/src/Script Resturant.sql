@@ -2978,7 +2978,8 @@ CREATE PROCEDURE [dbo].[SP_GetLastSrl_UserGroup]
     @UserGroupID int OUTPUT
 AS
 BEGIN
-    SELECT @UserGroupID = ISNULL(MAX(UserGroup_ID), 0) + 1 FROM [UserGroups];
+    -- The last number: the user groups' card adds one for a new group.
+    SELECT @UserGroupID = ISNULL(MAX(UserGroup_ID), 0) FROM [UserGroups];
     SELECT @UserGroupID;
 END
 

@@ -246,8 +246,9 @@ Partial Public Class frm_ProgramSettings
         cboCurrency.ValueMember = "CurrencyID"
         arrSetting = POSBuissnes.programsettings.GetAllSettings(1, CompID, LocalBranchNo)
         ' DataSource and ValueMember are set first so this stored currency id can be matched
-        ' against CurrencyID.
-        cboCurrency.SelectedValue = arrSetting(194)
+        ' against CurrencyID, as a number: Mono's SelectedValue finds only an equal value, where .NET
+        ' converts the text.
+        cboCurrency.SelectedValue = CInt(Val(arrSetting(194)))
 
         cmdPoints.DataSource = POSBuissnes.SalesReportMaker.dtAllPointInformation
         cmdPoints.ValueMember = "Point_ID"
@@ -342,6 +343,7 @@ Partial Public Class frm_ProgramSettings
         ReadWater.Close()
         ' Only the value 1 checks the box. Any other value, including the 0 set on a failed
         ' lookup, clears it.
+        GetPointInfo()
         If CallCenter = 1 Then
             CB_CallCenter.Checked = True
         Else

@@ -111,6 +111,35 @@ Partial Public Class frm_ProgramSettings
             {"222", RB_ByQty.Checked}, {"262", CB_AutoPointCust.Checked}})
     End Sub
 
+    ''' <summary>
+    ''' The point tab, as Load reads it back: this computer's kind in Tos.txt ("cash", "server" or
+    ''' "tablet"), the waiters' switch in water.txt, whether this computer's point (pos.txt) is a
+    ''' call centre, and rental (setting 191, saved as the general tab saves it).
+    ''' </summary>
+    Private Sub btn_Save_Click(sender As Object, e As EventArgs) Handles btn_Save.Click
+        Dim folder As String = IO.Directory.GetCurrentDirectory
+        Dim kind As String = If(RB_CashPoint.Checked, "cash", If(RB_ServePoint.Checked, "server", If(RB_TabletPoint.Checked, "tablet", "")))
+        If kind <> "" Then My.Computer.FileSystem.WriteAllText(folder & "\Tos.txt", kind, False)
+        My.Computer.FileSystem.WriteAllText(folder & "\water.txt", If(CB_Watter2.Checked Or lbl_Watter.Checked, water2, water1), False)
+        PointOfSales.UpdatePoints_SearchItems(IO.File.ReadAllLines(folder & "\pos.txt")(0), If(CB_CallCenter.Checked, "1", "0"), CompID, LocalBranchNo, 1)
+        SaveTabSettings(New Dictionary(Of String, Object) From {{"191", CB_Rent.CheckState}})
+    End Sub
+
+    ''' <summary>The currency tab: the point's currency, setting 195, which Load selects.</summary>
+    Private Sub btn_Save5_Click(sender As Object, e As EventArgs) Handles btn_Save5.Click
+        SaveTabSettings(New Dictionary(Of String, Object) From {{"195", cboCurrency.SelectedValue}})
+    End Sub
+
+    ''' <summary>
+    ''' The maintenance tab: the report, language and printer of the maintenance label (settings
+    ''' 211, 213 and 215) and of the customer's maintenance slip (212, 214 and 216).
+    ''' </summary>
+    Private Sub Btn_MSave_Click(sender As Object, e As EventArgs) Handles Btn_MSave.Click
+        SaveTabSettings(New Dictionary(Of String, Object) From {
+            {"211", Cmb_MReports.SelectedIndex}, {"212", Cmb_MCustReports.SelectedIndex}, {"213", Cmb_MLanguage.SelectedIndex},
+            {"214", Cmb_MCustLanguage.SelectedIndex}, {"215", Cmb_MLabelPrinter.SelectedItem}, {"216", Cmb_MCustPrinter.SelectedItem}})
+    End Sub
+
     Private Sub btn_InventorySave_Click(sender As Object, e As EventArgs) Handles btn_InventorySave.Click
         SaveTabSettings(New Dictionary(Of String, Object) From {{"111", CB_HideCurrQtyAndDiff.Checked}})
     End Sub

@@ -248,7 +248,7 @@ Public Class frm_UserGroups
         Call DisableButtons()
 
         txtUserGroupADesc.Enabled = True
-        txtUserGroupADesc.Enabled = True
+        txtUserGroupEDesc.Enabled = True
 
 
     End Sub
@@ -268,7 +268,7 @@ Public Class frm_UserGroups
         Call EnableButtons()
 
         txtUserGroupADesc.Enabled = False
-        txtUserGroupADesc.Enabled = False
+        txtUserGroupEDesc.Enabled = False
 
     End Sub
 
@@ -334,7 +334,8 @@ Public Class frm_UserGroups
 
 
         Else
-            ClearComponetns()
+            txtUserGroupADesc.Clear()
+            txtUserGroupEDesc.Clear()
         End If
     End Sub
 
