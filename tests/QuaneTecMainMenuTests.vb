@@ -47,6 +47,22 @@ Public Class QuaneTecMainMenuTests
                       End Sub)
     End Sub
 
+    ' The waiting report of the main menu lists the day's held orders, with the held order's total.
+    <Fact>
+    Public Sub WaitingReportListsTheHeldOrders()
+        db.Scalar("INSERT INTO Hold_Table (Hold_Number, Hold_Status, HoldTime, CasheerNo, PointNo, BranchNo, CompID, BranchID) VALUES (4711, 1, GETDATE(), 1, 1, 1, 1, 1)")
+        db.Scalar("INSERT INTO SlaveTable (Table_No, Item_Barcode, Ptoducts_Desc, Qty, Sell_Price, IndexRow, BranchID) VALUES (4711, '47110', N'Tea', 2, 1.5, 1, 1)")
+        Screens.OnSta(Sub()
+                          Using main As New MainForm("")
+                              main.dtAdministratorInformation = User.GetUserInformations_ByIDAndPassword(1, "1", 1, 1).Tables(0)
+                              main.Show()
+                              main.تقريرالانتظارToolStripMenuItem.PerformClick()
+                              Dim held = main.MdiChildren.OfType(Of Frm_HoldSMS)().Single().gv_master.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CInt(r.Cells("Col_Invoice_No").Value) = 4711)
+                              Assert.Equal(3.0, CDbl(held.Cells("Col_SellInvValue").Value))
+                          End Using
+                      End Sub)
+    End Sub
+
     ' The connection code typed on the main window, after Shift, Ctrl and Alt alone and with Shift
     ' held, opens the connection window; it saves the server and the database in a new folder's
     ' CS.txt, and the program there lists that database's users.

@@ -315,10 +315,9 @@
         ShowChild(frm)
     End Sub
 
+    ''' <summary>The waiting report: the held orders of the chosen days, with their items.</summary>
     Private Sub تقريرالانتظارToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles تقريرالانتظارToolStripMenuItem.Click
-        Dim frm As New frm_ProgramSettings
-        frm.integrationTab.SelectedTab = frm.TabP_WatingReport
-        ShowChild(frm)
+        ShowChild(New Frm_HoldSMS)
     End Sub
 
     ''' <summary>The agent's contact details are those that the title bar shows.</summary>
