@@ -89,7 +89,7 @@ Public Class QuaneTecFrontOfficeTests
                               Screens.WhenOpen(Of frmPayment2)(Sub(p) Screens.Press(p, "BtnCash", "btnDone"))
                               frm.btn_Total.PerformClick()
                               Dim wait = Date.Now.AddSeconds(20)
-                              While Not Directory.Exists(spool) AndAlso Date.Now < wait
+                              While (Not Directory.Exists(spool) OrElse Directory.GetFiles(spool).Length = 0) AndAlso Date.Now < wait
                                   Application.DoEvents()
                               End While
                           End Using
