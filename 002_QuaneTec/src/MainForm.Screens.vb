@@ -106,6 +106,18 @@
         ShowChild(New frm_ExpensesType)
     End Sub
 
+    Private Sub EnterExpenses_Click(sender As Object, e As EventArgs) Handles EnterExpenses.Click
+        ShowChild(New frm_Expenses)
+    End Sub
+
+    Private Sub تقاريرالمصاريفToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles تقاريرالمصاريفToolStripMenuItem.Click
+        ShowChild(New frm_ExpensesRep)
+    End Sub
+
+    Private Sub معاملتحويلالموادToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles معاملتحويلالموادToolStripMenuItem.Click
+        ShowChild(New frm_UnitConvertion)
+    End Sub
+
     Private Sub GiftVoucherMenuItem_Click(sender As Object, e As EventArgs) Handles GiftVoucherMenuItem.Click
         ShowChild(New frm_Giftvoucher)
     End Sub
@@ -130,6 +142,10 @@
         ShowChild(New frm_BarcodePrint)
     End Sub
 
+    Private Sub ScaleSettingsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ScaleSettingsToolStripMenuItem.Click
+        ShowChild(New frm_ScaleSettings)
+    End Sub
+
     Private Sub SetupScreenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SetupScreenToolStripMenuItem.Click
         ShowChild(New Frm_SetUpTools)
     End Sub
@@ -140,6 +156,10 @@
 
     Private Sub ToolStripMenuItem_Rental_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem_Rental.Click
         ShowChild(New frm_Rental)
+    End Sub
+
+    Private Sub ToolStripMenuItemمعلوماتالفروع_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItemمعلوماتالفروع.Click
+        ShowChild(New frm_Branch)
     End Sub
 
     Private Sub TransferBranchsMenuItem_Click(sender As Object, e As EventArgs) Handles TransferBranchsMenuItem.Click
@@ -179,7 +199,7 @@
     End Sub
 
     Private Sub البيعToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles البيعToolStripMenuItem.Click
-        ShowChild(New NewRestMain)
+        btnInvoice_Click(sender, e)
     End Sub
 
     Private Sub التذكيراتToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles التذكيراتToolStripMenuItem.Click
@@ -210,12 +230,20 @@
         ShowChild(New frm_ShortcutGroup)
     End Sub
 
+    Private Sub إضافةموادلمجموعاتاللمسToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles إضافةموادلمجموعاتاللمسToolStripMenuItem.Click
+        ShowChild(New frm_ShortcutItems)
+    End Sub
+
     Private Sub الموادالبديلةToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles الموادالبديلةToolStripMenuItem.Click
         ShowChild(New frm_AlternativeProducts)
     End Sub
 
     Private Sub الموادالملحقةToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles الموادالملحقةToolStripMenuItem.Click
         ShowChild(New frm_RelatedMaterialOfProduct2)
+    End Sub
+
+    Private Sub ملاحظاتالموادToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ملاحظاتالموادToolStripMenuItem.Click
+        ShowChild(New frm_ProductNote)
     End Sub
 
     Private Sub بطاقاتالائتمانToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles بطاقاتالائتمانToolStripMenuItem.Click
@@ -320,10 +348,9 @@
         ShowChild(frm)
     End Sub
 
+    ''' <summary>The waiting report: the held orders of the chosen days, with their items.</summary>
     Private Sub تقريرالانتظارToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles تقريرالانتظارToolStripMenuItem.Click
-        Dim frm As New frm_ProgramSettings
-        frm.integrationTab.SelectedTab = frm.TabP_WatingReport
-        ShowChild(frm)
+        ShowChild(New Frm_HoldSMS)
     End Sub
 
     ''' <summary>The agent's contact details are those that the title bar shows.</summary>
