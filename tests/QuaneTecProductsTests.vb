@@ -136,7 +136,7 @@ Public Class QuaneTecProductsTests
     <Fact>
     Public Sub ScaleExportWithoutSettingsAsksForThePath()
         Category(707, 7071, "Cheese")
-        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_Cat_No, P_SubCat_No, P_Unit_No, P_Tax, P_Price1, P_Discount, IsScale, CompID, BranchID) VALUES ('2170001', '2170001', 'Feta', 'Feta', 707, 7071, 1, 1, 6, 0, 1, 1, 1)")
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_Cat_No, P_SubCat_No, P_Unit_No, P_Tax, P_Price1, P_Discount, IsScale, CompID, BranchID) VALUES ('9170001', '2170001', 'Feta', 'Feta', 707, 7071, 1, 1, 6, 0, 1, 1, 1)")
         Dim message As String = Nothing, listed As Integer
         OnSta(Sub()
                   Using card As New frm_Products
