@@ -321,6 +321,7 @@ Partial Class frm_Branch
         Me.KeyPreview = True
         Me.MaximizeBox = False
         Me.Name = "frm_Branch"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         CType(Me.gvBranchs, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ToolStrip1.ResumeLayout(False)
         Me.ToolStrip1.PerformLayout()

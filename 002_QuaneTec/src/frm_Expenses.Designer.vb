@@ -215,6 +215,7 @@ Partial Class frm_Expenses
         Me.KeyPreview = True
         Me.MaximizeBox = False
         Me.Name = "frm_Expenses"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         CType(Me.gvExpenses, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ToolStrip1.ResumeLayout(False)
         Me.ToolStrip1.PerformLayout()

@@ -234,6 +234,7 @@ Partial Class frm_ExpensesRep
         Me.KeyPreview = True
         Me.MaximizeBox = False
         Me.Name = "frm_ExpensesRep"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         CType(Me.gvExpenses, System.ComponentModel.ISupportInitialize).EndInit()
         Me.GroupBox1.ResumeLayout(False)
         Me.GroupBox1.PerformLayout()

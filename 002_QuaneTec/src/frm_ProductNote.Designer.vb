@@ -260,6 +260,7 @@ Partial Class frm_ProductNote
         Me.KeyPreview = True
         Me.MaximizeBox = False
         Me.Name = "frm_ProductNote"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         CType(Me.gvFlavors, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.nudMaximum, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.nudRequired, System.ComponentModel.ISupportInitialize).EndInit()

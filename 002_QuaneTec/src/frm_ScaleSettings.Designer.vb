@@ -231,6 +231,7 @@ Partial Class frm_ScaleSettings
         Me.KeyPreview = True
         Me.MaximizeBox = False
         Me.Name = "frm_ScaleSettings"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         CType(Me.gvScales, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.nudScaleModel, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ToolStrip1.ResumeLayout(False)

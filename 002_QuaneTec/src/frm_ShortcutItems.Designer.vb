@@ -159,6 +159,7 @@ Partial Class frm_ShortcutItems
         Me.KeyPreview = True
         Me.MaximizeBox = False
         Me.Name = "frm_ShortcutItems"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         CType(Me.gvShortcutItems, System.ComponentModel.ISupportInitialize).EndInit()
         Me.GroupBox1.ResumeLayout(False)
         Me.GroupBox1.PerformLayout()

@@ -331,6 +331,7 @@ Partial Class frm_UnitConvertion
         Me.KeyPreview = True
         Me.MaximizeBox = False
         Me.Name = "frm_UnitConvertion"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         CType(Me.gvUnitProductConvertion, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.gvUnitConvertion, System.ComponentModel.ISupportInitialize).EndInit()
         Me.tabProducts.ResumeLayout(False)
