@@ -114,4 +114,52 @@ Public Class QuaneTecFrontOfficeTests
         db.Scalar("INSERT INTO SlaveInv (Inv_No, POSNo, BranchNo, IndexRow, Item_Barcode, Qty, Sell_Price, Tax_Per, Discount_Per) VALUES (9481, 1, 1, 1, N'9481', 1, 32.5, 0, 0)")
         Assert.Equal(before + 32.5, cash(), 2)
     End Sub
+
+    ' A customer numbered as the customer card numbers a new one buys on credit: the invoice is
+    ' booked to that customer, not to the cash customer (the save books customer 2 as 1).
+    <Fact>
+    Public Sub CreditSaleIsBookedToTheCustomer()
+        Dim id = POSBuissnes.Customer.GetMaxCustID(1, 1) + 1
+        db.Scalar("INSERT INTO Customers (Cust_ID, Cust_Name, Cust_Grp_No, Cust_Status_No, CompID, BranchID) VALUES (" & id & ", N'Credit Omar', 1, 1, 1, 1)")
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_Tax, P_Price1, P_IsActive, CompID, BranchID) VALUES (N'9491', N'9491', N'Falafel', N'Falafel', 1, 6, 1, 1, 1)")
+        Screens.OnSta(Sub()
+                          Using frm As New frmFrontOffice
+                              frm.dtCashier = UserData.SelectUserInformations_ByIDAndPassword(1, "1", 1, 1).Tables(0)
+                              frm.Show()
+                              frm.cmdCustumerName.SelectedValue = id
+                              frm.tbBarCode.Text = "9491"
+                              frm.AddProductToGVByBarcode(False)
+                              Screens.WhenOpen(Of frmPayment2)(Sub(p)
+                                                                   Screens.Find(Of CheckBox)(p, "CB_Credit").Checked = True
+                                                                   Screens.Press(p, "btnDone")
+                                                               End Sub)
+                              frm.btn_Total.PerformClick()
+                          End Using
+                      End Sub)
+        Assert.Equal(id, CInt(db.Scalar("SELECT Customer_No FROM MasterInvoice m INNER JOIN SlaveInv s ON s.Inv_No = m.Invoice_No WHERE s.Item_Barcode = N'9491'")))
+    End Sub
+
+    ' The point's open-cash password is not set on a new database: the drawer button opens the
+    ' drawer at once, here through the cash printer (open-cash type 1).
+    <Fact>
+    Public Sub OpenCashWithNoPasswordOpensTheDrawer()
+        POSBuissnes.PrintCrystalReport.r_CompID = 1
+        POSBuissnes.PrintCrystalReport.r_BranchID = 1
+        Dim game = GetType(frmFrontOffice).Assembly.GetType("QuaneTec.modGame")
+        game.GetField("sOpenCashPassword").SetValue(Nothing, POSBuissnes.programsettings.GetOpenCash(1))
+        game.GetField("OpenCashType").SetValue(Nothing, CShort(1))
+        Dim spool = NewSpool()
+        Try
+            Screens.OnSta(Sub()
+                              Using frm As New frmFrontOffice
+                                  frm.dtCashier = UserData.SelectUserInformations_ByIDAndPassword(1, "1", 1, 1).Tables(0)
+                                  frm.Show()
+                                  frm.btn_OpenCash.PerformClick()
+                              End Using
+                          End Sub)
+        Finally
+            game.GetField("OpenCashType").SetValue(Nothing, CShort(0))
+        End Try
+        Assert.Contains("doc=OpenDrawer", File.ReadAllText(Path.Combine(spool, "cashdrawer.log")))
+    End Sub
 End Class
