@@ -5,7 +5,10 @@ Imports QuaneTec
 ' The main window's menu items and keys that open the program's screens.
 <Collection("WizardDatabase")>
 Public Class QuaneTecMainMenuTests
+    Private ReadOnly db As WizardDatabase
+
     Public Sub New(db As WizardDatabase)
+        Me.db = db
         Directory.SetCurrentDirectory(db.Folder)
         File.WriteAllText("pos.txt", "1")
         PrintCrystalReport.r_CompID = 1
@@ -44,20 +47,87 @@ Public Class QuaneTecMainMenuTests
                       End Sub)
     End Sub
 
-    ' The connection code typed on the main window opens the database connection window.
+    ' The waiting report of the main menu lists the day's held orders, with the held order's total.
     <Fact>
-    Public Sub TypedConnectionCodeOpensTheConnectionWindow()
+    Public Sub WaitingReportListsTheHeldOrders()
+        db.Scalar("INSERT INTO Hold_Table (Hold_Number, Hold_Status, HoldTime, CasheerNo, PointNo, BranchNo, CompID, BranchID) VALUES (4711, 1, GETDATE(), 1, 1, 1, 1, 1)")
+        db.Scalar("INSERT INTO SlaveTable (Table_No, Item_Barcode, Ptoducts_Desc, Qty, Sell_Price, IndexRow, BranchID) VALUES (4711, '47110', N'Tea', 2, 1.5, 1, 1)")
         Screens.OnSta(Sub()
                           Using main As New MainForm("")
-                              Dim opened = False
-                              Screens.WhenOpen(Of frm_SetDatabaseConnection)(Sub(f)
-                                                                                 opened = True
-                                                                                 f.Close()
-                                                                             End Sub)
-                              For Each ch In "X" & vbBack & Branchs.SetDatabaseConnection
-                                  Screens.CallPrivate(main, "MainForm_KeyDown", main.btnInvoice, New KeyEventArgs(If(ch = vbBack, Keys.Back, CType(AscW(ch), Keys))))
+                              main.dtAdministratorInformation = User.GetUserInformations_ByIDAndPassword(1, "1", 1, 1).Tables(0)
+                              main.Show()
+                              main.تقريرالانتظارToolStripMenuItem.PerformClick()
+                              Dim held = main.MdiChildren.OfType(Of Frm_HoldSMS)().Single().gv_master.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CInt(r.Cells("Col_Invoice_No").Value) = 4711)
+                              Assert.Equal(3.0, CDbl(held.Cells("Col_SellInvValue").Value))
+                          End Using
+                      End Sub)
+    End Sub
+
+    ' The connection code typed on the main window, after Shift, Ctrl and Alt alone and with Shift
+    ' held, opens the connection window; it saves the server and the database in a new folder's
+    ' CS.txt, and the program there lists that database's users.
+    <Fact>
+    Public Sub TypedConnectionCodeOpensTheConnectionWindowThatSavesTheDatabase()
+        Dim folder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))).FullName
+        Try
+            Screens.OnSta(Sub()
+                              Using main As New MainForm("")
+                                  Screens.WhenOpen(Of frm_SetDatabaseConnection)(Sub(f)
+                                                                                     Directory.SetCurrentDirectory(folder)
+                                                                                     f.txtServerName.Text = db.Server
+                                                                                     f.txtServerPassword.Text = "pos"
+                                                                                     f.txtDBName.Text = db.Name
+                                                                                     Screens.WhenOpen(Of frm_Msg)(Sub(m) m.Close())
+                                                                                     f.btn_Save.PerformClick()
+                                                                                 End Sub)
+                                  For Each k In {Keys.ShiftKey Or Keys.Shift, Keys.ControlKey Or Keys.Control, Keys.Menu Or Keys.Alt, Keys.Back Or Keys.Shift}.Concat(Branchs.SetDatabaseConnection.Select(Function(ch) CType(AscW(ch), Keys) Or Keys.Shift))
+                                      Screens.CallPrivate(main, "MainForm_KeyDown", main.btnInvoice, New KeyEventArgs(k))
+                                  Next
+                              End Using
+                          End Sub)
+            Directory.SetCurrentDirectory(folder)
+            Assert.Equal("admin", POSDataAccess.UserData.SelectAll_UserInformations(1, 1).Tables(0).Rows(0)("User_Login_Name"))
+        Finally
+            Directory.SetCurrentDirectory(db.Folder)
+        End Try
+    End Sub
+
+    ' The main window fits a 1366x768 screen with every menu on its bar (MDepit too, as VisibleBtn
+    ' shows it), the invoice button below the bar and the main buttons inside the window.
+    <Fact>
+    Public Sub MenusAndMainButtonsAreInReach()
+        Screens.OnSta(Sub()
+                          Using main As New MainForm("")
+                              main.dtAdministratorInformation = User.GetUserInformations_ByIDAndPassword(1, "1", 1, 1).Tables(0)
+                              main.Show()
+                              main.ToolStripMenuItem2.Visible = True
+                              main.MenuStrip1.PerformLayout()
+                              Assert.True(main.Width <= 1366 AndAlso main.Height <= 768)
+                              For Each item As ToolStripItem In main.MenuStrip1.Items
+                                  If item.Available Then Assert.True(item.Placement = ToolStripItemPlacement.Main AndAlso Not item.Bounds.IntersectsWith(main.Btn_Alerts.Bounds), item.Name)
                               Next
-                              Assert.True(opened)
+                              Assert.True(main.btnInvoice.Top >= main.MenuStrip1.Bottom)
+                              Assert.True(main.ClientRectangle.Contains(main.FlowLayoutPanel1.Bounds))
+                          End Using
+                      End Sub)
+    End Sub
+
+    ' The alerts badge shows the count of today's reminders and opens their list.
+    <Fact>
+    Public Sub AlertsBadgeCountsTodaysRemindersAndOpensTheirList()
+        Allert.Allert_Insert(Allert.GetMaxAllertNo() + 1, False, "a", "Call the supplier", Today, Today, Today, Today.AddSeconds(86399))
+        Screens.OnSta(Sub()
+                          Using main As New MainForm("")
+                              main.dtAdministratorInformation = User.GetUserInformations_ByIDAndPassword(1, "1", 1, 1).Tables(0)
+                              main.Show()
+                              Assert.Equal(CStr(Allert.SelectAllertToMain(1).Rows.Count), main.Btn_Alerts.Text)
+                              Assert.True(main.Btn_Alerts.Visible)
+                              Using shot As New Bitmap(main.Btn_Alerts.Width, main.Btn_Alerts.Height)
+                                  main.Btn_Alerts.DrawToBitmap(shot, main.Btn_Alerts.ClientRectangle)
+                                  Assert.Contains(Enumerable.Range(0, shot.Width * shot.Height), Function(i) shot.GetPixel(i Mod shot.Width, i \ shot.Width).G > 200)
+                              End Using
+                              Screens.CallPrivate(main, "Btn_Alerts_Click", main.Btn_Alerts, EventArgs.Empty)
+                              Assert.True(main.gv_data.Visible)
                           End Using
                       End Sub)
     End Sub

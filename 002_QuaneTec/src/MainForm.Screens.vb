@@ -69,6 +69,11 @@
         If gv_data.Visible Then gv_data.BringToFront()
     End Sub
 
+    ''' <summary>A PictureBox draws no Text: the badge draws the alert count that Load and VisibleBtn give it.</summary>
+    Private Sub Btn_Alerts_Paint(sender As Object, e As PaintEventArgs) Handles Btn_Alerts.Paint
+        TextRenderer.DrawText(e.Graphics, Btn_Alerts.Text, Btn_Alerts.Font, Btn_Alerts.ClientRectangle, Color.White, TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter)
+    End Sub
+
     Private Sub Btn_Close_Click(sender As Object, e As EventArgs) Handles Btn_Close.Click
         Me.Close()
     End Sub
@@ -101,6 +106,18 @@
         ShowChild(New frm_ExpensesType)
     End Sub
 
+    Private Sub EnterExpenses_Click(sender As Object, e As EventArgs) Handles EnterExpenses.Click
+        ShowChild(New frm_Expenses)
+    End Sub
+
+    Private Sub تقاريرالمصاريفToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles تقاريرالمصاريفToolStripMenuItem.Click
+        ShowChild(New frm_ExpensesRep)
+    End Sub
+
+    Private Sub معاملتحويلالموادToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles معاملتحويلالموادToolStripMenuItem.Click
+        ShowChild(New frm_UnitConvertion)
+    End Sub
+
     Private Sub GiftVoucherMenuItem_Click(sender As Object, e As EventArgs) Handles GiftVoucherMenuItem.Click
         ShowChild(New frm_Giftvoucher)
     End Sub
@@ -125,6 +142,10 @@
         ShowChild(New frm_BarcodePrint)
     End Sub
 
+    Private Sub ScaleSettingsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ScaleSettingsToolStripMenuItem.Click
+        ShowChild(New frm_ScaleSettings)
+    End Sub
+
     Private Sub SetupScreenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SetupScreenToolStripMenuItem.Click
         ShowChild(New Frm_SetUpTools)
     End Sub
@@ -135,6 +156,10 @@
 
     Private Sub ToolStripMenuItem_Rental_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem_Rental.Click
         ShowChild(New frm_Rental)
+    End Sub
+
+    Private Sub ToolStripMenuItemمعلوماتالفروع_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItemمعلوماتالفروع.Click
+        ShowChild(New frm_Branch)
     End Sub
 
     Private Sub TransferBranchsMenuItem_Click(sender As Object, e As EventArgs) Handles TransferBranchsMenuItem.Click
@@ -174,7 +199,7 @@
     End Sub
 
     Private Sub البيعToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles البيعToolStripMenuItem.Click
-        ShowChild(New NewRestMain)
+        btnInvoice_Click(sender, e)
     End Sub
 
     Private Sub التذكيراتToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles التذكيراتToolStripMenuItem.Click
@@ -205,12 +230,20 @@
         ShowChild(New frm_ShortcutGroup)
     End Sub
 
+    Private Sub إضافةموادلمجموعاتاللمسToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles إضافةموادلمجموعاتاللمسToolStripMenuItem.Click
+        ShowChild(New frm_ShortcutItems)
+    End Sub
+
     Private Sub الموادالبديلةToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles الموادالبديلةToolStripMenuItem.Click
         ShowChild(New frm_AlternativeProducts)
     End Sub
 
     Private Sub الموادالملحقةToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles الموادالملحقةToolStripMenuItem.Click
         ShowChild(New frm_RelatedMaterialOfProduct2)
+    End Sub
+
+    Private Sub ملاحظاتالموادToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ملاحظاتالموادToolStripMenuItem.Click
+        ShowChild(New frm_ProductNote)
     End Sub
 
     Private Sub بطاقاتالائتمانToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles بطاقاتالائتمانToolStripMenuItem.Click
@@ -315,10 +348,9 @@
         ShowChild(frm)
     End Sub
 
+    ''' <summary>The waiting report: the held orders of the chosen days, with their items.</summary>
     Private Sub تقريرالانتظارToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles تقريرالانتظارToolStripMenuItem.Click
-        Dim frm As New frm_ProgramSettings
-        frm.integrationTab.SelectedTab = frm.TabP_WatingReport
-        ShowChild(frm)
+        ShowChild(New Frm_HoldSMS)
     End Sub
 
     ''' <summary>The agent's contact details are those that the title bar shows.</summary>
@@ -343,7 +375,7 @@
         If e.KeyCode = Keys.Back Then
             keyDownStrting = ""
         Else
-            keyDownStrting &= Convert.ToChar(e.KeyValue)
+            keyDownStrting &= Convert.ToChar(e.KeyCode)
         End If
         If keyDownStrting.Trim.ToUpper = Branchs.SetDatabaseConnection Or keyDownStrting.Trim.ToUpper = Branchs.SetDatabaseConnection2 Then
             keyDownStrting = ""
