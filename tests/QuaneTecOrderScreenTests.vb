@@ -33,4 +33,38 @@ Public Class QuaneTecOrderScreenTests
                           End Using
                       End Sub)
     End Sub
+
+    ' Screen 1, switched on in the order-screen settings (Save, confirmed), is opened by the sales
+    ' screen's Screen orders button and shows the open invoice routed to it.
+    <Fact>
+    Public Sub ScreenSwitchedOnInTheSettingsOpensWithItsOrders()
+        db.Scalar("INSERT INTO SubCategories (Sub_Cat_ID, Sub_Cat_ADesc, Sub_Cat_EDesc, Cat_No, Secondary_Printer, IsVisible, IsCombo, CompID, BranchID) VALUES (95, N'Oven', N'Oven', 1, N'1', 1, 0, 1, 1)")
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_SubCat_No, P_Cat_No, P_Unit_No, P_Tax, P_Price1, P_Cost, P_Current_Qnty, P_IsActive, P_IsVisible, CompID, BranchID) VALUES (N'9501', N'9501', N'Pizza', N'Pizza', 95, 1, 1, 1, 4, 2, 10, 1, 1, 1, 1)")
+        db.Scalar("INSERT INTO MasterInvoice (Invoice_No, Sell_Date, Sell_Time, Cashier_No, point_No, Branch_No, Customer_No, Order_Type_No, Paid_Value, payment_type_No, CompID) VALUES (74, CONVERT(Date, SYSDATETIME()), SYSDATETIME(), 1, 1, 1, 0, 1, 4, 1, 1)")
+        db.Scalar("INSERT INTO SlaveInv (Inv_No, POSNo, BranchNo, Item_Barcode, Unit_Price, Sell_Price, Qty, Ptoducts_Desc, Sub_Cat_ID, IndexRow, CompID) VALUES (74, 1, 1, N'9501', 4, 4, 1, N'Pizza', 95, 1, 1)")
+        modGame.StartTime = "00:00"
+        modGame.EndTime = "23:59"
+        Screens.OnSta(Sub()
+                          Using settings As New frm_ScreensSettings
+                              settings.Show()
+                              settings.GV_ScreensSettings.Item("Col_Active", 0).Value = True
+                              Dim yes As New Timer With {.Interval = 100}
+                              AddHandler yes.Tick, Sub()
+                                                       Dim box = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Name = "MessageBoxForm")
+                                                       If box Is Nothing Then Return
+                                                       yes.Stop()
+                                                       box.DialogResult = DialogResult.Yes
+                                                   End Sub
+                              yes.Start()
+                              settings.Btn_Save.PerformClick()
+                          End Using
+                          Using buttons As New frm_Settings(False, False, False, True)
+                              buttons.btn_ScreenOrders_Click(buttons, EventArgs.Empty, True)
+                          End Using
+                          Dim screen = Application.OpenForms.OfType(Of frm_OrderSecreen1X).Single()
+                          Dim shown = Enumerable.Range(1, 8).Select(Function(n) Screens.Find(Of Label)(screen, "LblOrderNo" & n)).Where(Function(l) l.Parent.Visible AndAlso CStr(l.Tag) = "74")
+                          Assert.Single(shown)
+                          screen.Close()
+                      End Sub)
+    End Sub
 End Class

@@ -48,7 +48,8 @@ Public Class frm_ScreensSettings
         End Try
 
         Col_PointName.DataSource = Dt_Points
-        Col_PointName.DisplayMember = If(InterfaceLanguage = InterfaceArabic, "Point_AName", "Point_EName")
+        ' The point's number is shown: Mono's combo cell keeps the shown text as its value, which Save reads.
+        Col_PointName.DisplayMember = "Point_ID"
         Col_PointName.ValueMember = "Point_ID"
         If dt.Rows.Count > 0 Then
 
