@@ -71,4 +71,36 @@ Public Class QuaneTecPurchaseReportTests
                           End Using
                       End Sub)
     End Sub
+
+    ' The batch-number search of the sales tab hands the invoice of the card payment double-clicked
+    ' there to the report's batch filter: the report lists that invoice alone, and its spend per
+    ' visitor, with no visitor counts on the day's invoices, is a number.
+    <Fact>
+    Public Sub BatchNumberSearchFiltersTheReportToThePaymentsInvoice()
+        Dim lines As New DataTable
+        For Each c In {"IndexRow", "IsReplP1P2", "SalePrice", "P2", "Tax", "Barcode", "ItemName", "G_ID", "Unit_No", "Quantity", "Services", "P_Cost", "Discount", "OfferQty", "OfferPrice", "P_ID"}
+            lines.Columns.Add(c)
+        Next
+        lines.Rows.Add(1, False, 5, 5, 0, "8403", "Oil", 1, 1, 1, 0, 2, 0, 0, 0, "8403")
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_SubCat_No, P_Cat_No, P_Unit_No, P_Tax, P_Price1, P_Cost, P_Current_Qnty, CompID, BranchID) VALUES (N'8403', N'8403', N'Oil', N'Oil', 1, 1, 1, 1, 5, 2, 10, 1, 1)")
+        For Each no In {8403, 8404}
+            Call New POSDataAccess.InvoiceDataAcces().AddNew_MasterInvoice(no, Date.Today, Date.Now, 1, 1, 1, 1, 1, 1, 1, Date.Today.Year, 10, 1, 1, 1, -1, "-1", "-1", "-1", -1, -1, 5, "-1",
+                                                                      lines, "", "", "", "", "", "", "0", 1, 0, "", 0, 1, 1, -1, False, "0", False)
+        Next
+        db.Scalar("INSERT INTO MasterInvoiceIntegration (Invoice_No, BatchNum, Inv_NoIntegration, Reference_Id, TransactionType, TransDateTime) VALUES (8404, 84, N'T84', N'R84', N'Sale', GETDATE())")
+        Screens.OnSta(Sub()
+                          Using frm As New frm_salesreportmaker
+                              frm.Show()
+                              frm.RB_FullSearch.Checked = True
+                              Screens.WhenOpen(Of Frm_BatchNoSearch)(Sub(f)
+                                                                         f.txtBatchNo.Text = "84"
+                                                                         f.btn_Search.PerformClick()
+                                                                         Screens.CallPrivate(f.gvMassIntegration, "OnCellDoubleClick", New DataGridViewCellEventArgs(0, 0))
+                                                                     End Sub)
+                              frm.btn_BatchNoSearch.PerformClick()
+                              Assert.Equal({8404}, CType(frm.gvAllMasterInvoice.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) CInt(r("Invoice_No"))))
+                              Assert.Matches("^[0-9.,]+$", frm.lblAvgConPerson.Text)
+                          End Using
+                      End Sub)
+    End Sub
 End Class

@@ -217,6 +217,18 @@ Partial Public Class frm_salesreportmaker
         FillGV_AllMasterInvoice()
     End Sub
 
+    ''' <summary>
+    ''' The invoice of the card payment double-clicked on the batch-number search is the report's
+    ''' batch filter (InvBatchNo); a search closed without one (0) lifts it. Printing a payment's
+    ''' slip there follows setting 250, as on the day's invoices.
+    ''' </summary>
+    Private Sub btn_BatchNoSearch_Click(sender As Object, e As EventArgs) Handles btn_BatchNoSearch.Click
+        Dim frm As New Frm_BatchNoSearch(Val(arrSetting(249)) <> 0)
+        frm.ShowDialog()
+        InvBatchNo = frm.Inv_No
+        btnRefresh_Click(sender, e)
+    End Sub
+
     Private Sub btnPrintSelectedInvoice_Click(sender As Object, e As System.EventArgs) Handles btn_PrintSelectedInvoice1.Click
         ' An empty invoice table makes the button do nothing. Past this check, CurrentRow is used
         ' without its own check.

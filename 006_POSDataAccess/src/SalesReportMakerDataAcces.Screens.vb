@@ -83,11 +83,13 @@ Partial Public Class SalesReportMakerDataAcces
     End Function
 
     ''' <summary>
-    ''' The visitors counted on the invoices of the period, as Vositors.
+    ''' The visitors counted on the invoices of the period, as Vositors; an invoice saved without a
+    ''' count (the sales screen asks for none unless set to) is one visitor, so a day's sales are
+    ''' never spread over no visitors.
     ''' </summary>
     Public Shared Function GetAllVisitors(StartDate As Object, EndDate As Object, StarTime As Object, EndTime As Object, Cashier_No As Object, Customer_No As Object, payment_type_No As Object, Point_Number As Object, Order_Type As Object) As DataTable
         Dim cmd As New SqlCommand
-        cmd.CommandText = "SELECT ISNULL(SUM(M.VisitorNo), 0) AS Vositors FROM MasterInvoice AS M" &
+        cmd.CommandText = "SELECT ISNULL(SUM(ISNULL(M.VisitorNo, 1)), 0) AS Vositors FROM MasterInvoice AS M" &
             ScreenFilter(cmd, "M", "Sell_Time", StartDate, EndDate, StarTime, EndTime, InvoiceFilters(Cashier_No, Customer_No, payment_type_No, Point_Number, Order_Type))
         Return FillScreen(ConStr, cmd)
     End Function
