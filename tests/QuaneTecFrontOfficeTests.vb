@@ -61,9 +61,9 @@ Public Class QuaneTecFrontOfficeTests
         Assert.Equal(8.0, CDbl(db.Scalar("SELECT P_Current_Qnty FROM Products WHERE P_Barcode = N'9201'")))
     End Sub
 
-    ' A new item (no stock, lowest stock 1) is scanned, its line clicked as the admin (who may give
-    ' samples) and paid in cash: the line keeps quantity 1 and the invoice, printed after the save
-    ' as the point's settings say (the wizard's "print invoice now"), reaches the spool with its line.
+    ' A new item (no stock, lowest stock 1) is scanned with quantity 1, its quantity cell clicked
+    ' as the admin (who may give samples) and 2 typed, and paid in cash: the invoice, printed after
+    ' the save as the point's settings say (the wizard's "print invoice now"), reaches the spool.
     <Fact>
     Public Sub NewItemSoldIsPrintedOnItsReceipt()
         db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_SubCat_No, P_Cat_No, P_Unit_No, P_Tax, P_Price1, P_Cost, P_Current_Qnty, P_Min_Qnty, P_IsActive, P_IsVisible, CompID, BranchID) VALUES (N'9471', N'9471', N'Mint tea', N'Mint tea', 1, 1, 1, 1, 3.25, 1, 0, 1, 1, 1, 1, 1)")
@@ -83,20 +83,22 @@ Public Class QuaneTecFrontOfficeTests
                               frm.Show()
                               frm.tbBarCode.Text = "9471"
                               frm.AddProductToGVByBarcode(False)
-                              Screens.CallPrivate(frm, "nformationOFOrdersGV_CellMouseClick", frm.nformationOFOrdersGV, New DataGridViewCellMouseEventArgs(1, 0, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
                               Assert.Equal(1.0, CDbl(frm.nformationOFOrdersGV.Rows(0).Cells("Col_Qty").Value))
                               Assert.Equal("3.250 JD", frm.lblSubTotal.Text)
+                              Screens.WhenOpen(Of frm_Keypad)(Sub(k) Screens.Press(k, "button2", "done"))
+                              Screens.CallPrivate(frm, "nformationOFOrdersGV_CellMouseClick", frm.nformationOFOrdersGV, New DataGridViewCellMouseEventArgs(frm.Col_Qty.Index, 0, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
+                              Assert.Equal("6.500 JD", frm.lblSubTotal.Text)
                               Screens.WhenOpen(Of frmPayment2)(Sub(p) Screens.Press(p, "BtnCash", "btnDone"))
                               frm.btn_Total.PerformClick()
                               Dim wait = Date.Now.AddSeconds(20)
-                              While Not Directory.Exists(spool) AndAlso Date.Now < wait
+                              While (Not Directory.Exists(spool) OrElse Directory.GetFiles(spool).Length = 0) AndAlso Date.Now < wait
                                   Application.DoEvents()
                               End While
                           End Using
                       End Sub)
         Dim receipt = File.ReadAllText(Directory.GetFiles(spool).Single())
+        Assert.Contains("| 3.25 | 2 | 6.5 |", receipt)
         Assert.Contains("Mint tea", receipt)
-        Assert.Contains("3.25", receipt)
     End Sub
 
     ' An order held on a table picked from the free tables comes back from the held tables and is
@@ -130,8 +132,8 @@ Public Class QuaneTecFrontOfficeTests
         Assert.False(CBool(db.Scalar("SELECT Hold_Status FROM Hold_Table WHERE Hold_Number = 7")))
     End Sub
 
-    ' The close cash (the sales screen's GetCashBox, frmReceiptCash) counts today's cash invoice of
-    ' the cashier's point: a sale of 32.50 raises the cash to hand over by 32.50.
+    ' The close cash (the sales screen's GetCashBox, frmReceiptCash) counts today's cash sales of
+    ' the cashier's point: a sale of 32.50 paid in cash raises the cash to hand over by 32.50.
     <Fact>
     Public Sub CloseCashCountsTheCashTakenToday()
         Dim cash = Function()
@@ -139,10 +141,18 @@ Public Class QuaneTecFrontOfficeTests
                        Screens.OnSta(Sub() box = CDbl(GetType(frmReceiptCash).GetMethod("GetCashBox", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(New frmReceiptCash, Nothing)))
                        Return box
                    End Function
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_Tax, P_Price1, P_IsActive, CompID, BranchID) VALUES (N'9481', N'9481', N'Lemonade', N'Lemonade', 1, 32.5, 1, 1, 1)")
         Dim before = cash()
-        db.Scalar("INSERT INTO MasterInvoice (Invoice_No, Sell_Date, Sell_Time, Cashier_No, Customer_No, Paid_Value, point_No, Branch_No, Company_No, payment_type_No, CardType) VALUES (9481, '" & Date.Today.ToString("yyyy-MM-dd") & "', '" & Date.Now.ToString("yyyy-MM-dd HH:mm:ss") & "', 1, 1, 32.5, 1, 1, 1, 1, NULL)")
-        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, CompID, BranchID) VALUES (N'9481', N'9481', N'Lemonade', N'Lemonade', 1, 1)")
-        db.Scalar("INSERT INTO SlaveInv (Inv_No, POSNo, BranchNo, IndexRow, Item_Barcode, Qty, Sell_Price, Tax_Per, Discount_Per) VALUES (9481, 1, 1, 1, N'9481', 1, 32.5, 0, 0)")
+        Screens.OnSta(Sub()
+                          Using frm As New frmFrontOffice
+                              frm.dtCashier = UserData.SelectUserInformations_ByIDAndPassword(1, "1", 1, 1).Tables(0)
+                              frm.Show()
+                              frm.tbBarCode.Text = "9481"
+                              frm.AddProductToGVByBarcode(False)
+                              Screens.WhenOpen(Of frmPayment2)(Sub(p) Screens.Press(p, "BtnCash", "btnDone"))
+                              frm.btn_Total.PerformClick()
+                          End Using
+                      End Sub)
         Assert.Equal(before + 32.5, cash(), 2)
     End Sub
 

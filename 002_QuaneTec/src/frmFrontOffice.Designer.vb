@@ -386,7 +386,7 @@ Partial Class frmFrontOffice
         Me.nformationOFOrdersGV.AllowUserToResizeRows = False
         Me.nformationOFOrdersGV.AutoGenerateColumns = False
         Me.nformationOFOrdersGV.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.nformationOFOrdersGV.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Column3, Me.Col_Column1, Me.Col_Column2, Me.Col_UnitPriceWithTDS, Me.Col_Qty, Me.Col_Column4, Me.Col_CurrentQntyItem, Me.Col_EBT, Me.IsReplP1P2, Me.OfferQty, Me.OfferPrice, Me.P2, Me.isFamilyCombo, Me.ComboQty, Me.G_IDGV, Me.ServicesVGV, Me.ServicesGV, Me.P_IDGV, Me.DiscountGV, Me.Price_TypeGV, Me.P_CostGV, Me.Unit_NoGV, Me.NumberOfPrintGV, Me.OldHoldNumberGV, Me.QtyInHoldGV, Me.index, Me.TaxValues, Me.TaxGV, Me.DiscountVGV, Me.Barcodee})
+        Me.nformationOFOrdersGV.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Column3, Me.Col_Column1, Me.Barcodee, Me.index, Me.TaxGV, Me.DiscountVGV, Me.TaxValues, Me.ServicesVGV, Me.ServicesGV, Me.DiscountGV, Me.P_IDGV, Me.G_IDGV, Me.Price_TypeGV, Me.Unit_NoGV, Me.P_CostGV, Me.NumberOfPrintGV, Me.OldHoldNumberGV, Me.QtyInHoldGV, Me.ComboQty, Me.isFamilyCombo, Me.Col_Column2, Me.Col_UnitPriceWithTDS, Me.Col_Qty, Me.Col_Column4, Me.OfferQty, Me.IsReplP1P2, Me.OfferPrice, Me.P2, Me.Col_EBT, Me.Col_CurrentQntyItem})
         Me.nformationOFOrdersGV.EditMode = System.Windows.Forms.DataGridViewEditMode.EditOnEnter
         Me.nformationOFOrdersGV.MultiSelect = False
         Me.nformationOFOrdersGV.ReadOnly = True

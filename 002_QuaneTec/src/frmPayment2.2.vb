@@ -597,11 +597,12 @@ Partial Public Class frmPayment2
     End Sub
 
     ''' <summary>
-    ''' A card way asks for the card to be swiped.
+    ''' A card way asks for the card to be swiped and is the invoice's card type; cash and credit
+    ''' leave the card type empty, as the cash box and the reports count them.
     ''' </summary>
     Private Sub cmbcreditCardType_SelectedValueChanged(sender As Object, e As EventArgs) Handles cmbcreditCardType.SelectedValueChanged
         If cmbcreditCardType.SelectedValue Is Nothing OrElse TypeOf cmbcreditCardType.SelectedValue Is DataRowView Then Exit Sub
-        CardType = cmbcreditCardType.SelectedValue.ToString
+        CardType = If(IsCardType(cmbcreditCardType.SelectedValue), cmbcreditCardType.SelectedValue.ToString, "")
         lbl_Swipe.Visible = IsCardType(cmbcreditCardType.SelectedValue)
         Txt_payment.Focus()
     End Sub
