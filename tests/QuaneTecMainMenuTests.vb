@@ -115,4 +115,22 @@ Public Class QuaneTecMainMenuTests
                           End Using
                       End Sub)
     End Sub
+
+    ' The menu's sale item opens the sales screen for the signed-in user, as the Invoice button does.
+    <Fact>
+    Public Sub SaleItemOpensTheSalesScreen()
+        Screens.OnSta(Sub()
+                          Using main As New MainForm("")
+                              main.dtAdministratorInformation = User.GetUserInformations_ByIDAndPassword(1, "1", 1, 1).Tables(0)
+                              main.Show()
+                              Dim cashier As String = ""
+                              Screens.WhenOpen(Of frmFrontOffice)(Sub(f)
+                                                                      cashier = CStr(f.dtCashier.Rows(0)("User_Login_Name"))
+                                                                      f.Close()
+                                                                  End Sub)
+                              main.البيعToolStripMenuItem.PerformClick()
+                              Assert.Equal("admin", cashier)
+                          End Using
+                      End Sub)
+    End Sub
 End Class
