@@ -155,4 +155,40 @@ Public Class QuaneTecCustomerJobsTests
         Dim kept = New Net.WebClient().DownloadString(gateway)
         Assert.Contains("""mobile_number"":""962797050705"",""msg"":""Offer705""", kept)
     End Sub
+
+    ' A supplier saved with its account is copied into the chart of accounts by the accounting
+    ' page's supplier transfer, which reports how many were transferred; suppliers without an
+    ' account before it don't stop it.
+    <Fact>
+    Public Sub AccountingPageTransfersTheSuppliersAndCountsThem()
+        File.WriteAllText(Path.Combine(db.Folder, "water.txt"), "0")
+        db.Scalar("INSERT INTO Suppliers (Sup_ID, Sup_Name, CompID, BranchID) VALUES (701, N'No account 701', 1, 1)")
+        db.Scalar("INSERT INTO Suppliers (Sup_ID, Sup_Name, CompID, BranchID) VALUES (702, N'No account 702', 1, 1)")
+        Dim supplier As New Supplier(706, "Spice House 706", "", "0797060706", "", "", "", "", "Omar", "", "", "", 0, False, "", 0, 0, "021000706", 1, 0, 0, "", 0, "")
+        Assert.Equal(0, CInt(supplier.SaveSupplier()))
+        Assert.Equal("021000706", db.Scalar("SELECT Acc FROM Suppliers WHERE Sup_ID = 706"))
+        Dim count As String = Nothing
+        ' The accounting page shows when setting 218 (show accounting, slot 217) is on.
+        Dim shown = db.Scalar("SELECT Status FROM SettingsProgram WHERE ID = 218 AND PointNumber = 1").ToString()
+        db.Scalar("UPDATE SettingsProgram SET Status = '1' WHERE ID = 218")
+        Try
+            OnSta(Sub()
+                      Using settings As New frm_ProgramSettings
+                          settings.Show()
+                          settings.integrationTab.SelectedTab = settings.TabP_TabAccountIntegration
+                          ' The page asks whether to transfer; Yes.
+                          Dim yes As New Windows.Forms.Timer With {.Interval = 200, .Enabled = True}
+                          AddHandler yes.Tick, Sub() Application.OpenForms.OfType(Of Form)().Where(Function(f) f IsNot settings).ToList().ForEach(Sub(f) f.DialogResult = DialogResult.Yes)
+                          settings.btn_TrasferSupplier.PerformClick()
+                          yes.Dispose()
+                          count = settings.lbl_PurchaseTrans.Text
+                      End Using
+                  End Sub)
+        Finally
+            db.Scalar("UPDATE SettingsProgram SET Status = '" & shown & "' WHERE ID = 218")
+        End Try
+        Assert.Equal("Spice House 706", db.Scalar("SELECT AccountDetailNameAr FROM Acc_AccountDetail WHERE AccountDetailID = '021000706'"))
+        Dim suppliers = CInt(db.Scalar("SELECT COUNT(*) FROM Suppliers WHERE Acc <> ''"))
+        Assert.EndsWith(" " & suppliers, count)
+    End Sub
 End Class

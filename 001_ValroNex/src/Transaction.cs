@@ -1232,6 +1232,9 @@ namespace ValroNex
             {
                 var Setting = DBPOS.SettingAccounts.FirstOrDefault();
                 var Supp = DBPOS.Suppliers.Where(x => x.Sup_ID == SupplierID).FirstOrDefault();
+                // A supplier without a ledger account has no account to copy.
+                if (Supp == null || string.IsNullOrEmpty(Supp.Acc))
+                    return false;
                 var AccSuppliers = DBAcc.Acc_AccountDetails.Where(x => x.AccountDetailID == Supp.Acc).ToList();
                 DBAcc.Acc_AccountDetails.DeleteAllOnSubmit(AccSuppliers);
                 if (Setting != null)
@@ -1299,6 +1302,9 @@ namespace ValroNex
             }
             catch (Exception)
             {
+                // The failed insert stays pending in the context and every later submit would
+                // send it again, so the next supplier starts on a fresh context.
+                DBAcc = new DBAccUpdateDataContext(_CSPOS);
                 return false;
 
             }

@@ -61,7 +61,8 @@ Public Class Frm_Premiums
         For i As Integer = 0 To Counts - 1
             Premiums._SlaveInsert(MasterID, dtpPremiumDate.Value.AddMonths(i), PremiumValue(), 0)
         Next
-        DialogResult = DialogResult.OK
+        ' A sale's dialog returns OK; opened from the menu, the window closes once the plan is saved.
+        If Modal Then DialogResult = DialogResult.OK Else Close()
     End Sub
 
     Private Sub btn_Close_Click(sender As Object, e As EventArgs) Handles btn_Close.Click

@@ -3716,8 +3716,8 @@ AS
 BEGIN
     IF EXISTS (SELECT 1 FROM [Suppliers] WHERE Sup_Name = @SupName AND CompID = @CompID AND BranchID = @BranchID)
         RETURN -1;
-    INSERT INTO [Suppliers] (Sup_ID, Sup_Name, Sup_Address, Sup_Phone1, Sup_Phone2, Sup_Fax, Sup_Email, Notes, Contact_Name, Contact_SSN, Contact_Mobile, Contact_Email, Sup_UnderTax, Sup_TaxNumber, DebtRoof, DebtCount, ShowUnbiddenValue, CompID, BranchID)
-    VALUES (@SupID, @SupName, @SupAddress, @SupPhone1, @SupPhone2, @SupFax, @SupEmail, @Notes, @ContactName, @ContactSSN, @ContactMobile, @ContactEmail, @Sup_UnderTax, @Sup_TaxNumber, @DebtRoof, @DebtCount, @ShowUnbiddenValue, @CompID, @BranchID);
+    INSERT INTO [Suppliers] (Sup_ID, Sup_Name, Sup_Address, Sup_Phone1, Sup_Phone2, Sup_Fax, Sup_Email, Notes, Contact_Name, Contact_SSN, Contact_Mobile, Contact_Email, Sup_UnderTax, Sup_TaxNumber, DebtRoof, DebtCount, ShowUnbiddenValue, CompID, BranchID, Acc)
+    VALUES (@SupID, @SupName, @SupAddress, @SupPhone1, @SupPhone2, @SupFax, @SupEmail, @Notes, @ContactName, @ContactSSN, @ContactMobile, @ContactEmail, @Sup_UnderTax, @Sup_TaxNumber, @DebtRoof, @DebtCount, @ShowUnbiddenValue, @CompID, @BranchID, @AccSupId);
     RETURN 0;
 END
 

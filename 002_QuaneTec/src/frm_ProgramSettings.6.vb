@@ -85,7 +85,7 @@ Partial Public Class frm_ProgramSettings
         ElseIf result = DialogResult.Yes Then
             For i = 0 To dtSupplier.Rows.Count - 1
 
-                If bool = TRANSVC.TransferSupplier(dtSupplier.Rows(i).Item("Sup_ID"), CompID, LocalBranchNo) Then
+                If TRANSVC.TransferSupplier(dtSupplier.Rows(i).Item("Sup_ID"), CompID, LocalBranchNo) Then
                     count = count + 1
                 End If
             Next
