@@ -136,6 +136,7 @@ Public Class QuaneTecSettingsUserTests
                        Assert.Equal({1, 0, 1}, {s.Cmb_MReports.SelectedIndex, s.Cmb_MCustReports.SelectedIndex, s.Cmb_MCustLanguage.SelectedIndex})
                    End Sub)
         File.WriteAllText(Path.Combine(db.Folder, "water.txt"), "0")
+        db.Scalar("UPDATE SettingsProgram SET Status = N'1' WHERE ID = 195")
     End Sub
 
     ' The settings screen as the main window opens it, with the files that Load reads beside CS.txt.

@@ -2732,6 +2732,10 @@ UPDATE SettingsProgram SET Status = N'5' WHERE ID = 135;
 UPDATE SettingsProgram SET Status = N'2' WHERE ID = 141;
 -- Setting 229 is the format of amounts (0.000 or 0.00 on the settings screen).
 UPDATE SettingsProgram SET Status = N'0.000' WHERE ID = 229;
+-- Settings 147 and 148 are the shift's start and end times (HH:mm, the settings screen's time
+-- boxes), which the reports add to their dates.
+UPDATE SettingsProgram SET Status = N'00:00' WHERE ID = 147;
+UPDATE SettingsProgram SET Status = N'23:59' WHERE ID = 148;
 INSERT INTO PaymentsTypes (Pymnt_Type_ID, ADesc, EDesc) VALUES
  (1, N'نقدي', N'Cash'), (2, N'نقدي 2', N'Cash 2'), (3, N'فيزا', N'Visa'), (4, N'ماستر', N'Master'),
  (5, N'شيك', N'Cheque'), (6, N'قسيمة هدية', N'Gift'), (7, N'آجل', N'Credit'), (8, N'متعدد', N'Multi'),

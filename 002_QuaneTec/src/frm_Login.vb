@@ -1994,7 +1994,7 @@ Public Class frm_Login
     End Function
     Private Function IsServerAvailable() As Boolean
         Try
-            Dim ipAddress As String = "203.0.113.10"
+            Dim ipAddress As String = POSDataAccess.BranchsData.HeadOffice
             Dim pingSender As New Ping()
             Dim reply As PingReply = pingSender.Send(ipAddress, 3000) ' Timeout is in milliseconds (3 seconds in this example)
             Return If(reply.Status = IPStatus.Success, True, False)

@@ -1,7 +1,12 @@
 Imports POSBuissnes
 Imports System.Data.SqlClient
 Public Class BranchsData
-    Public Shared ServerConectionString As String = "Data Source=203.0.113.83 ;User Id=sa;Password=YOUR_PASSWORD_HERE;Connect Timeout=45;Initial Catalog=reef;"
+    ''' <summary>
+    ''' The head office's server: the appSettings key "HeadOffice" of the program's .config file, this
+    ''' machine when the key is not set.
+    ''' </summary>
+    Public Shared ReadOnly HeadOffice As String = If(Configuration.ConfigurationManager.AppSettings("HeadOffice"), "127.0.0.1")
+    Public Shared ServerConectionString As String = "Data Source=" & HeadOffice & " ;User Id=sa;Password=YOUR_PASSWORD_HERE;Connect Timeout=45;Initial Catalog=reef;"
 
 
     Public Shared Function AddBranchs(ByVal BranchNo As String, ByVal BranchNameAr As String, ByVal BranchNameEn As String, ByVal BranchType As Integer, ByVal PurchasesStore As Integer, ByVal SalesStore As Integer, ByVal AdmainPoint As Integer, ByVal AlterNativePoint As Integer, ByVal CompNote As String, ByVal BranchNote As String, ByVal IPAdress As String, ByVal DBName As String, ByVal Pass As String, ByVal CompID As Int16)
@@ -414,7 +419,7 @@ Public Class BranchsData
         DBOCommand.CommandType = CommandType.Text
         ' A branch whose AdmainPoint has no matching point row is left out, so an empty table can
         ' also mean "no admin point".
-        DBOCommand.CommandText = "SELECT Branchs.BranchNo, Branchs.BranchNameAr, Branchs.BranchNameEn, Branchs.AdmainPoint, Points_Informations.Point_AName, Points_Informations.Point_EName, Points_Informations.ComputerName, Points_Informations.InstanceName, Points_Informations.DataBaseName, Points_Informations.Password FROM Branchs INNER JOIN Points_Informations ON Branchs.BranchNo = Points_Informations.BranchNo AND Branchs.AdmainPoint = Points_Informations.Point_ID where Branchs.BranchNo = @branch and CompID=@CompID "
+        DBOCommand.CommandText = "SELECT Branchs.BranchNo, Branchs.BranchNameAr, Branchs.BranchNameEn, Branchs.AdmainPoint, Points_Informations.Point_AName, Points_Informations.Point_EName, Points_Informations.ComputerName, Points_Informations.InstanceName, Points_Informations.DataBaseName, Points_Informations.Password FROM Branchs INNER JOIN Points_Informations ON Branchs.BranchNo = Points_Informations.BranchNo AND Branchs.AdmainPoint = Points_Informations.Point_ID where Branchs.BranchNo = @branch and Branchs.CompID=@CompID "
         DBOCommand.Parameters.AddWithValue("@branch", branch)
         DBOCommand.Parameters.AddWithValue("@CompID", CompID)
         DBODataAdapter.SelectCommand = DBOCommand

@@ -45,8 +45,9 @@ Public Class UpdateBranchsDA
         Return status
     End Function
     ''' <summary>
-    ''' Merges Products rows from a branch database into DBNameServer, keyed by P_ID, BranchID and
-    ''' CompID. Returns 1 when the statement completes and 0 on any exception.
+    ''' Merges Products rows from DBNameServer into the branch database BranchDBNm, keyed by P_ID,
+    ''' BranchID and CompID, as every merge below does. Returns 1 when the statement completes and 0
+    ''' on any exception.
     ''' </summary>
     Public Shared Function UpdateBranch(CompID As Integer, BranchID As Integer, DBNameServer As String, BranchIP As String, BranchDBNm As String) As Integer
         Dim con As SqlConnection = New SqlConnection(SharedModule.ConStr(False))
@@ -58,8 +59,8 @@ Public Class UpdateBranchsDA
         ' P_Min_Qnty 1, P_Max_Qnty 1 and P_Start_Qty 0. A product first seen with a current
         ' quantity of 25 therefore arrives with 0. A later run takes the matched path and copies
         ' the 25 across, because the update branch does copy those four columns from the source.
-        Com.CommandText = "MERGE INTO [" & QuoteIdentifier(DBNameServer) & "].[dbo].[Products] AS TARG
-   Using [" & QuoteIdentifier(BranchIP) & "].[" & QuoteIdentifier(BranchDBNm) & "].[dbo].[Products] As SOR 
+        Com.CommandText = "MERGE INTO [" & QuoteIdentifier(BranchDBNm) & "].[dbo].[Products] AS TARG
+   Using [" & QuoteIdentifier(BranchIP) & "].[" & QuoteIdentifier(DBNameServer) & "].[dbo].[Products] As SOR 
     ON SOR.P_ID = TARG.P_ID
        And SOR.BranchID = TARG.BranchID
        AND SOR.CompID = TARG.CompID
