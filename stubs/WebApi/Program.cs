@@ -59,6 +59,22 @@ while (true)
                 transferred.AddRange(rows.Select(r => r.DeepClone()));
                 answer = new JsonObject { ["success"] = true };
                 break;
+            // Also a plain payment terminal, which 003's Dejavoo integration posts to (its BaseURL
+            // and the link's endpoint, e.g. terminal/Sale): it approves a request that names its
+            // Tpn, with no amount or one above 0, and answers with the request's reference and
+            // amounts and a GeneralResponse whose ResultCode 0 is approved.
+            case var path when path.StartsWith("POST /terminal/"):
+                var tx = JsonNode.Parse(body) as JsonObject ?? new JsonObject();
+                bool approved = !string.IsNullOrEmpty(tx["Tpn"]?.ToString()) && !(decimal.TryParse(tx["Amount"]?.ToString(), out var amount) && amount <= 0);
+                answer = new JsonObject
+                {
+                    ["GeneralResponse"] = new JsonObject { ["ResultCode"] = approved ? "0" : "1", ["Message"] = approved ? "Approved" : "Declined" },
+                    ["TransactionType"] = path.Substring("POST /terminal/".Length), ["ReferenceId"] = tx["ReferenceId"]?.ToString(),
+                    ["InvoiceNumber"] = tx["InvoiceNumber"]?.ToString(), ["PaymentType"] = tx["PaymentType"]?.ToString(),
+                    ["Amounts"] = new JsonObject { ["Amount"] = tx["Amount"]?.ToString(), ["TipAmount"] = tx["TipAmount"]?.ToString() },
+                    ["AuthCode"] = approved ? Random.Shared.Next(100000, 1000000).ToString() : "",
+                };
+                break;
             default:
                 status = 404;
                 answer = new JsonObject { ["status"] = 404, ["message"] = "Not found" };
