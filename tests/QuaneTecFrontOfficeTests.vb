@@ -60,4 +60,137 @@ Public Class QuaneTecFrontOfficeTests
         Assert.Equal(10.0, CDbl(db.Scalar("SELECT SUM(Qty * Sell_Price) FROM SlaveInv WHERE Ptoducts_Desc = N'Sage'")))
         Assert.Equal(8.0, CDbl(db.Scalar("SELECT P_Current_Qnty FROM Products WHERE P_Barcode = N'9201'")))
     End Sub
+
+    ' A new item (no stock, lowest stock 1) is scanned, its line clicked as the admin (who may give
+    ' samples) and paid in cash: the line keeps quantity 1 and the invoice, printed after the save
+    ' as the point's settings say (the wizard's "print invoice now"), reaches the spool with its line.
+    <Fact>
+    Public Sub NewItemSoldIsPrintedOnItsReceipt()
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_SubCat_No, P_Cat_No, P_Unit_No, P_Tax, P_Price1, P_Cost, P_Current_Qnty, P_Min_Qnty, P_IsActive, P_IsVisible, CompID, BranchID) VALUES (N'9471', N'9471', N'Mint tea', N'Mint tea', 1, 1, 1, 1, 3.25, 1, 0, 1, 1, 1, 1, 1)")
+        db.Scalar("UPDATE SettingsProgram SET Status = '1' WHERE ID IN (13, 132)")
+        Dim v(86) As Object, text As String = ""
+        POSBuissnes.User._CompID = 1
+        POSBuissnes.User._BranchID = 1
+        POSBuissnes.User.FillSettingsOfProgram(v(0), text, v(2), v(3), v(4), v(5), v(6), v(7), v(8), v(9), v(10), text, v(12), v(13), v(14), v(15), v(16), v(17), v(18), v(19),
+            v(20), v(21), v(22), v(23), v(24), v(25), v(26), v(27), v(28), v(29), v(30), v(31), v(32), v(33), v(34), v(35), v(36), v(37), v(38), v(39),
+            v(40), v(41), v(42), v(43), v(44), v(45), v(46), v(47), v(48), v(49), v(50), v(51), v(52), v(53), v(54), v(55), v(56), v(57), v(58), v(59),
+            v(60), v(61), v(62), v(63), v(64), v(65), v(66), v(67), v(68), v(69), v(70), v(71), v(72), v(73), v(74), v(75), v(76), v(77), v(78), v(79),
+            v(80), v(81), v(82), v(83), v(84), v(85), text)
+        Dim spool = NewSpool()
+        Screens.OnSta(Sub()
+                          Using frm As New frmFrontOffice
+                              frm.dtCashier = UserData.SelectUserInformations_ByIDAndPassword(1, "1", 1, 1).Tables(0)
+                              frm.Show()
+                              frm.tbBarCode.Text = "9471"
+                              frm.AddProductToGVByBarcode(False)
+                              Screens.CallPrivate(frm, "nformationOFOrdersGV_CellMouseClick", frm.nformationOFOrdersGV, New DataGridViewCellMouseEventArgs(1, 0, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
+                              Assert.Equal(1.0, CDbl(frm.nformationOFOrdersGV.Rows(0).Cells("Col_Qty").Value))
+                              Assert.Equal("3.250 JD", frm.lblSubTotal.Text)
+                              Screens.WhenOpen(Of frmPayment2)(Sub(p) Screens.Press(p, "BtnCash", "btnDone"))
+                              frm.btn_Total.PerformClick()
+                              Dim wait = Date.Now.AddSeconds(20)
+                              While (Not Directory.Exists(spool) OrElse Directory.GetFiles(spool).Length = 0) AndAlso Date.Now < wait
+                                  Application.DoEvents()
+                              End While
+                          End Using
+                      End Sub)
+        Dim receipt = File.ReadAllText(Directory.GetFiles(spool).Single())
+        Assert.Contains("Mint tea", receipt)
+        Assert.Contains("3.25", receipt)
+    End Sub
+
+    ' An order held on a table picked from the free tables comes back from the held tables and is
+    ' paid in cash: the invoice is saved and the table is free again.
+    <Fact>
+    Public Sub OrderHeldOnATableIsRecalledAndPaid()
+        File.WriteAllText(Path.Combine(db.Folder, "water.txt"), "0")
+        ' The company and branch of the held lines, as the login sets them.
+        POSBuissnes.PrintCrystalReport.r_CompID = 1
+        POSBuissnes.PrintCrystalReport.r_BranchID = 1
+        db.Scalar("INSERT INTO SubCategories (Sub_Cat_ID, Sub_Cat_ADesc, Sub_Cat_EDesc, Cat_No, IsVisible, IsCombo, CompID, BranchID) VALUES (94, N'Grill', N'Grill', 1, 1, 0, 1, 1)")
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_SubCat_No, P_Cat_No, P_Unit_No, P_Tax, P_Price1, P_Cost, P_Current_Qnty, P_IsActive, P_IsVisible, CompID, BranchID) VALUES (N'9401', N'9401', N'Kofta', N'Kofta', 94, 1, 1, 1, 7, 3, 10, 1, 1, 1, 1)")
+        Screens.OnSta(Sub()
+                          Using frm As New frmFrontOffice
+                              frm.dtCashier = UserData.SelectUserInformations_ByIDAndPassword(1, "1", 1, 1).Tables(0)
+                              frm.Show()
+                              frm.tbBarCode.Text = "9401"
+                              frm.AddProductToGVByBarcode(False)
+                              Screens.WhenOpen(Of frm_HoldTablesInsert)(Sub(p) p.flpHoldTables.Controls.OfType(Of Button).First(Function(b) CInt(b.Tag) = 7).PerformClick())
+                              frm.btn_Hold.PerformClick()
+                              Assert.Equal(0, frm.nformationOFOrdersGV.Rows.Count)
+                              Screens.WhenOpen(Of frm_HoldTablesRetrieval)(Sub(r) Screens.Press(r, "H7"))
+                              frm.btn_Hold.PerformClick()
+                              Assert.Equal("Kofta", frm.nformationOFOrdersGV.Rows(0).Cells("Col_Column1").Value)
+                              Screens.WhenOpen(Of frmPayment2)(Sub(p) Screens.Press(p, "BtnCash", "btnDone"))
+                              frm.btn_Total.PerformClick()
+                              Assert.Equal(0, frm.nformationOFOrdersGV.Rows.Count)
+                          End Using
+                      End Sub)
+        Assert.Equal(7.0, CDbl(db.Scalar("SELECT SUM(Qty * Sell_Price) FROM SlaveInv WHERE Ptoducts_Desc = N'Kofta'")))
+        Assert.False(CBool(db.Scalar("SELECT Hold_Status FROM Hold_Table WHERE Hold_Number = 7")))
+    End Sub
+
+    ' The close cash (the sales screen's GetCashBox, frmReceiptCash) counts today's cash invoice of
+    ' the cashier's point: a sale of 32.50 raises the cash to hand over by 32.50.
+    <Fact>
+    Public Sub CloseCashCountsTheCashTakenToday()
+        Dim cash = Function()
+                       Dim box As Double = 0
+                       Screens.OnSta(Sub() box = CDbl(GetType(frmReceiptCash).GetMethod("GetCashBox", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(New frmReceiptCash, Nothing)))
+                       Return box
+                   End Function
+        Dim before = cash()
+        db.Scalar("INSERT INTO MasterInvoice (Invoice_No, Sell_Date, Sell_Time, Cashier_No, Customer_No, Paid_Value, point_No, Branch_No, Company_No, payment_type_No, CardType) VALUES (9481, '" & Date.Today.ToString("yyyy-MM-dd") & "', '" & Date.Now.ToString("yyyy-MM-dd HH:mm:ss") & "', 1, 1, 32.5, 1, 1, 1, 1, NULL)")
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, CompID, BranchID) VALUES (N'9481', N'9481', N'Lemonade', N'Lemonade', 1, 1)")
+        db.Scalar("INSERT INTO SlaveInv (Inv_No, POSNo, BranchNo, IndexRow, Item_Barcode, Qty, Sell_Price, Tax_Per, Discount_Per) VALUES (9481, 1, 1, 1, N'9481', 1, 32.5, 0, 0)")
+        Assert.Equal(before + 32.5, cash(), 2)
+    End Sub
+
+    ' A customer numbered as the customer card numbers a new one buys on credit: the invoice is
+    ' booked to that customer, not to the cash customer (the save books customer 2 as 1).
+    <Fact>
+    Public Sub CreditSaleIsBookedToTheCustomer()
+        Dim id = POSBuissnes.Customer.GetMaxCustID(1, 1) + 1
+        db.Scalar("INSERT INTO Customers (Cust_ID, Cust_Name, Cust_Grp_No, Cust_Status_No, CompID, BranchID) VALUES (" & id & ", N'Credit Omar', 1, 1, 1, 1)")
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_Tax, P_Price1, P_IsActive, CompID, BranchID) VALUES (N'9491', N'9491', N'Falafel', N'Falafel', 1, 6, 1, 1, 1)")
+        Screens.OnSta(Sub()
+                          Using frm As New frmFrontOffice
+                              frm.dtCashier = UserData.SelectUserInformations_ByIDAndPassword(1, "1", 1, 1).Tables(0)
+                              frm.Show()
+                              frm.cmdCustumerName.SelectedValue = id
+                              frm.tbBarCode.Text = "9491"
+                              frm.AddProductToGVByBarcode(False)
+                              Screens.WhenOpen(Of frmPayment2)(Sub(p)
+                                                                   Screens.Find(Of CheckBox)(p, "CB_Credit").Checked = True
+                                                                   Screens.Press(p, "btnDone")
+                                                               End Sub)
+                              frm.btn_Total.PerformClick()
+                          End Using
+                      End Sub)
+        Assert.Equal(id, CInt(db.Scalar("SELECT Customer_No FROM MasterInvoice m INNER JOIN SlaveInv s ON s.Inv_No = m.Invoice_No WHERE s.Item_Barcode = N'9491'")))
+    End Sub
+
+    ' The point's open-cash password is not set on a new database: the drawer button opens the
+    ' drawer at once, here through the cash printer (open-cash type 1).
+    <Fact>
+    Public Sub OpenCashWithNoPasswordOpensTheDrawer()
+        POSBuissnes.PrintCrystalReport.r_CompID = 1
+        POSBuissnes.PrintCrystalReport.r_BranchID = 1
+        Dim game = GetType(frmFrontOffice).Assembly.GetType("QuaneTec.modGame")
+        game.GetField("sOpenCashPassword").SetValue(Nothing, POSBuissnes.programsettings.GetOpenCash(1))
+        game.GetField("OpenCashType").SetValue(Nothing, CShort(1))
+        Dim spool = NewSpool()
+        Try
+            Screens.OnSta(Sub()
+                              Using frm As New frmFrontOffice
+                                  frm.dtCashier = UserData.SelectUserInformations_ByIDAndPassword(1, "1", 1, 1).Tables(0)
+                                  frm.Show()
+                                  frm.btn_OpenCash.PerformClick()
+                              End Using
+                          End Sub)
+        Finally
+            game.GetField("OpenCashType").SetValue(Nothing, CShort(0))
+        End Try
+        Assert.Contains("doc=OpenDrawer", File.ReadAllText(Path.Combine(spool, "cashdrawer.log")))
+    End Sub
 End Class

@@ -1242,7 +1242,9 @@ CREATE TABLE [dbo].[Points_Informations] (
     [LastBackUp] nvarchar(255) NULL,
     [LastInv] date NULL,
     [Outlet_ID] nvarchar(255) NULL,
-    [SearchItems] nvarchar(255) NULL
+    [SearchItems] nvarchar(255) NULL,
+    -- 1 shows the contracts menu on this point's main window (MainForm.GetPointInfo).
+    [Contract] int NULL DEFAULT 1
 );
 GO
 CREATE TABLE [dbo].[PreMasterInvoice] (
@@ -1418,11 +1420,6 @@ CREATE TABLE [dbo].[ScaleSettings] (
     [ScaleWeight] bit NULL DEFAULT 0
 );
 GO
-CREATE TABLE [dbo].[ScreenPoints] (
-    [Point_id] int NULL DEFAULT 0,
-    [Screen_id] int NULL DEFAULT 0
-);
-GO
 -- frm_ScreensSettings fills its grid from columns 0 to 9 by ordinal (ScreenForm 4, ScreenActive 5, Position5 9).
 CREATE TABLE [dbo].[Screens] (
     [ScreenNo] int NULL DEFAULT 0,
@@ -1437,6 +1434,12 @@ CREATE TABLE [dbo].[Screens] (
     [Position5] nvarchar(255) NULL,
     [Point] int NULL DEFAULT 0
 );
+GO
+-- The point of each screen, as frm_ScreensSettings saves it (Screens.Point); the order screens
+-- that a point opens are read through it (ScreensSettingsDA.GetScreensActivation).
+CREATE VIEW [dbo].[ScreenPoints]
+AS
+SELECT Point AS Point_id, ScreenNo AS Screen_id FROM Screens
 GO
 CREATE TABLE [dbo].[ScreensTransactions] (
     [Branch_id] int NULL DEFAULT 0,
@@ -1545,6 +1548,10 @@ CREATE TABLE [dbo].[SettingAccount] (
     [VtRinv] int NULL DEFAULT 0,
     [VtRP] int NULL DEFAULT 0
 );
+GO
+-- Branch 1's accounts: the supplier card reads its Suppliers account (SupplierNewData.GetSuppAccSetting),
+-- the accounting screen (AccountSetting) sets them.
+INSERT INTO SettingAccount (BranchNo) VALUES (1);
 GO
 CREATE TABLE [dbo].[SettingsProgram] (
     [PointNumber] int NULL DEFAULT 0,
@@ -1737,16 +1744,18 @@ CREATE TABLE [dbo].[SlaveStaffMeals] (
     [User_ID] int NULL DEFAULT 0
 );
 GO
+-- A held line is written without its company (InvoiceDataAcces.AddNew_SlaveWTable) and read back
+-- for company 1 (Get_SlaveTable).
 CREATE TABLE [dbo].[SlaveTable] (
     [BranchID] int NULL DEFAULT 0,
-    [CompID] int NULL DEFAULT 0,
+    [CompID] int NULL DEFAULT 1,
     [CurrentCarOdometer] nvarchar(255) NULL,
     [Cust_CarNumber] nvarchar(50) NULL,
     [CustomerID] int NULL DEFAULT 0,
     [CustomerName] nvarchar(255) NULL,
     [Discount_Per] float NULL DEFAULT 0,
     [IndexRow] int NULL DEFAULT 0,
-    [isFamilyCombo] nvarchar(255) NULL,
+    [isFamilyCombo] bit NULL DEFAULT 0,
     [Item_Barcode] nvarchar(50) NULL,
     [Item_Cost] float NULL DEFAULT 0,
     [Item_ID] int NULL DEFAULT 0,
@@ -2710,6 +2719,11 @@ BEGIN
 END
 -- The gift-voucher validity (114) and the return period (130) are day counts of 1 to 365.
 UPDATE SettingsProgram SET Status = N'1' WHERE ID IN (114, 130);
+-- Setting 45's password is the open-cash password of the point; empty is none (the sales screen
+-- asks for it when it is not empty).
+UPDATE SettingsProgram SET Password = N'' WHERE ID = 45;
+-- Setting 25 prints the invoice (setting 13, the wizard's "print invoice now") with each order.
+UPDATE SettingsProgram SET Status = N'1' WHERE ID = 25;
 -- Company 1, which the wizard's company step updates and the reports join to their rows; its name
 -- and tax number are read as text before the branch (A_SharedClass.Get_CompanyInfo).
 INSERT INTO Company_Informations (Comp_ID, Comp_AName, Comp_EName, Tax_Number, CompID, BranchID) VALUES (1, N'', N'', N'', 1, 1);
@@ -2732,8 +2746,8 @@ UPDATE SettingsProgram SET Status = N'5' WHERE ID = 135;
 UPDATE SettingsProgram SET Status = N'2' WHERE ID = 141;
 -- Setting 229 is the format of amounts (0.000 or 0.00 on the settings screen).
 UPDATE SettingsProgram SET Status = N'0.000' WHERE ID = 229;
--- Settings 147 and 148 are the shift's start and end times (HH:mm, the settings screen's time
--- boxes), which the reports add to their dates.
+-- Settings 147 and 148 are the day's start and end (the settings screen's HH:mm boxes); the order
+-- screens read the day's orders between them, and the reports add them to their dates.
 UPDATE SettingsProgram SET Status = N'00:00' WHERE ID = 147;
 UPDATE SettingsProgram SET Status = N'23:59' WHERE ID = 148;
 INSERT INTO PaymentsTypes (Pymnt_Type_ID, ADesc, EDesc) VALUES
@@ -2741,7 +2755,17 @@ INSERT INTO PaymentsTypes (Pymnt_Type_ID, ADesc, EDesc) VALUES
  (5, N'شيك', N'Cheque'), (6, N'قسيمة هدية', N'Gift'), (7, N'آجل', N'Credit'), (8, N'متعدد', N'Multi'),
  (9, N'معفى من الضريبة', N'Tax Free'), (10, N'أمريكان إكسبريس', N'American Express'), (11, N'قسائم الغذاء', N'Food Stamp'),
  (12, N'ديسكفر', N'Discover Card'), (13, N'نقاط', N'Points');
-INSERT INTO OrderType (No, ADesc, EDesc) VALUES (1, N'سفري', N'Takeaway'), (2, N'طلب من السيارة', N'Drive Thru'), (3, N'توصيل', N'Delivery'), (4, N'طلب إلكتروني', N'API');
+-- Order_Type_No as the payment screens save it (enmOrderType) and the order screens and delivery reports read it.
+INSERT INTO OrderType (No, ADesc, EDesc) VALUES (1, N'سفري', N'Takeaway'), (2, N'توصيل', N'Delivery'), (3, N'صالة', N'Dine in'), (4, N'طلب إلكتروني', N'API');
+-- The restaurant's tables 1 to 20 (Hold_Table, numbers under 300), free: the hold picker offers the
+-- free ones, holding an order takes its table and paying the order frees it again.
+DECLARE @TableNo int;
+SET @TableNo = 1;
+WHILE @TableNo <= 20
+BEGIN
+    INSERT INTO Hold_Table (Hold_Number, SortedNo, Hold_Status, btnPrintProfoma, CompID, BranchID, BranchNo) VALUES (@TableNo, @TableNo, 0, 0, 1, 1, 1);
+    SET @TableNo = @TableNo + 1;
+END
 -- The user card selects the third group of the branch when it opens; 5 are the delivery drivers
 -- (the delivery report) and 6 the company's managers (signed in at every branch).
 INSERT INTO UserGroups (UserGroup_ID, UserGroup_ADesc, UserGroup_EDesc, CompID, BranchID) VALUES (1, N'مدير', N'Admin', 1, 1), (2, N'كاشير', N'Cashier', 1, 1),
@@ -2761,6 +2785,11 @@ INSERT INTO UserPremissions (User_ID, CompID, BranchID, AllowOpenCash, AllowStaf
 VALUES (1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 0, N'100',
     N'', N'', N'', N'', N'', N'', N'', N'', N'', N'', N'', N'', N'', N'', N'', N'', N'0', 0);
 INSERT INTO Customers (Cust_ID, Cust_Name, Cust_Grp_No, Cust_Status_No, CompID, BranchID, Register_Date) VALUES (1, N'Cash customer', 1, 1, 1, 1, GETDATE());
+-- The customers that the code reserves: 2 the offer customer (its sales are saved as the cash
+-- customer's), 1000000 the EBT customer and 10000001 the Visa customer (a card sale of the cash
+-- customer). The customer card numbers a new customer after the highest below 1000000.
+INSERT INTO Customers (Cust_ID, Cust_Name, Cust_Grp_No, Cust_Status_No, CompID, BranchID, Register_Date) VALUES
+ (2, N'offer', 1, 1, 1, 1, GETDATE()), (1000000, N'EBT customer', 1, 1, 1, 1, GETDATE()), (10000001, N'Visa customer', 1, 1, 1, 1, GETDATE());
 INSERT INTO CustomersGroups (Cust_Group_ID, Cust_Group_Name, Cust_Group_NameEng, Cust_Group_Status, Cust_Group_Discount, CompID, BranchID) VALUES (1, N'عام', N'General', 1, 0, 1, 1);
 INSERT INTO CustomersGroups_Status (CustGrp_Status_ID, CustGrp_Status_Desc, CompID, BranchID) VALUES (1, N'Active', 1, 1), (2, N'Inactive', 1, 1);
 INSERT INTO Stores (Store_ID, Store_AName, Store_EName, SalesStore, PurchasesStore, BranchNo, BranchID, CompID) VALUES (1, N'المخزن الرئيسي', N'Main store', 1, 1, 1, 1, 1);
@@ -2774,11 +2803,13 @@ INSERT INTO PriceType (Price_ID, PriceDecAr, PriceDecEn) VALUES (1, N'سعر 1',
 INSERT INTO PurchaseType (TypeID, PurchaseDescAr, PurchaseDescEn) VALUES (1, N'نقدي', N'Cash'), (2, N'آجل', N'Credit');
 INSERT INTO TransType (Trans_ID, Trans_ADesc, Trans_EDesc) VALUES (1, N'شراء', N'Purchase'), (2, N'مرتجع شراء', N'Purchase return');
 -- The order screens are only read and updated (ScreensSettingsDA, frm_OrderSecreen*): one row per
--- screen form, switched off until frm_ScreensSettings turns it on for a point.
-INSERT INTO Screens (ScreenNo, ScreenDesc, ScreenForm, ScreenActive, ScreenX, ScreenY, DisplayOrderNo) VALUES
- (1, N'Screen 1', N'frm_OrderSecreen1X', 0, N'0', N'0', 0), (2, N'Screen 2', N'frm_OrderSecreen2', 0, N'0', N'0', 0),
- (3, N'Screen 3', N'frm_OrderSecreen3', 0, N'0', N'0', 0), (4, N'Screen 4', N'frm_OrderSecreen4X', 0, N'0', N'0', 0),
- (5, N'Screen 5', N'frm_OrderSecreen5X', 0, N'0', N'0', 0), (6, N'Screen 6', N'frm_OrderSecreen6X', 0, N'0', N'0', 0);
+-- screen form of point 1, switched off until frm_ScreensSettings turns it on; each screen's Next,
+-- Prev and Position keys are keys of its combos that no other screen holds (Save takes no empty one).
+INSERT INTO Screens (ScreenNo, ScreenDesc, ScreenForm, ScreenActive, ScreenX, ScreenY, DisplayOrderNo, MoveNext, MovePrev, Position5, Point) VALUES
+ (1, N'Screen 1', N'frm_OrderSecreen1X', 0, N'0', N'0', 0, N'Add', N'Subtract', N'Multiply', 1), (2, N'Screen 2', N'frm_OrderSecreen2', 0, N'0', N'0', 0, N'NumPad1', N'NumPad2', N'NumPad3', 1),
+ (3, N'Screen 3', N'frm_OrderSecreen3', 0, N'0', N'0', 0, N'NumPad4', N'NumPad5', N'NumPad6', 1), (4, N'Screen 4', N'frm_OrderSecreen4X', 0, N'0', N'0', 0, N'NumPad7', N'NumPad8', N'NumPad9', 1),
+ (5, N'Screen 5', N'frm_OrderSecreen5X', 0, N'0', N'0', 0, N'MediaNextTrack', N'MediaPreviousTrack', N'MediaPlayPause', 1),
+ (6, N'Screen 6', N'frm_OrderSecreen6X', 0, N'0', N'0', 0, N'VolumeUp', N'VolumeDown', N'MediaStop', 1);
 INSERT INTO MasterWS_Type (MasterWS_ID, Desc_Arabic, Desc_English) VALUES (1, N'تالف', N'Wasted'), (2, N'عينة', N'Sample');
 GO
 
@@ -2838,7 +2869,7 @@ CREATE PROCEDURE [dbo].[SP_GetLastSrl_Unit]
     @UnitID int OUTPUT
 AS
 BEGIN
-    SELECT @UnitID = ISNULL(MAX(Unit_ID), 0) + 1 FROM [Units];
+    SELECT @UnitID = ISNULL(MAX(Unit_ID), 0) FROM [Units];
     SELECT @UnitID;
 END
 
@@ -2913,7 +2944,7 @@ CREATE PROCEDURE [dbo].[SP_GetLastSrl_MainCategory]
     @BranchID int = NULL
 AS
 BEGIN
-    SELECT @CatID = ISNULL(MAX(Cat_ID), 0) + 1 FROM [MainCategories] WHERE CompID = @CompID AND BranchID = @BranchID;
+    SELECT @CatID = ISNULL(MAX(Cat_ID), 0) FROM [MainCategories] WHERE CompID = @CompID AND BranchID = @BranchID;
     SELECT @CatID;
 END
 
@@ -3566,7 +3597,7 @@ CREATE PROCEDURE [dbo].[SP_GetLastSrl_Crrency]
     @CurID int OUTPUT
 AS
 BEGIN
-    SELECT @CurID = ISNULL(MAX(Cur_ID), 0) + 1 FROM [Currency];
+    SELECT @CurID = ISNULL(MAX(Cur_ID), 0) FROM [Currency];
     SELECT @CurID;
 END
 
@@ -3575,7 +3606,7 @@ CREATE PROCEDURE [dbo].[SP_GetLastSrl_Crrency2]
     @CurID int OUTPUT
 AS
 BEGIN
-    SELECT @CurID = ISNULL(MAX(CurrencyID), 0) + 1 FROM CurrencySetting;
+    SELECT @CurID = ISNULL(MAX(CurrencyID), 0) FROM CurrencySetting;
     SELECT @CurID;
 END
 
@@ -3604,8 +3635,8 @@ AS
 BEGIN
     IF EXISTS (SELECT 1 FROM [Stores] WHERE Store_AName = @StoreAName AND CompID = @CompID AND BranchNo = @BranchNo)
         RETURN -1;
-    INSERT INTO [Stores] (Store_ID, Store_AName, Store_EName, Store_Address, Store_Phone1, Store_Phone2, Store_Notes, SalesStore, PurchasesStore, CostAccount, CompID, BranchNo)
-    VALUES (@StoreID, @StoreAName, @StoreEName, @StoreAddress, @StorePhone1, @StorePhone2, @StoreNotes, @SalesStore, @PurchasesStore, @CostAccount, @CompID, @BranchNo);
+    INSERT INTO [Stores] (Store_ID, Store_AName, Store_EName, Store_Address, Store_Phone1, Store_Phone2, Store_Notes, SalesStore, PurchasesStore, CostAccount, CompID, BranchNo, BranchID)
+    VALUES (@StoreID, @StoreAName, @StoreEName, @StoreAddress, @StorePhone1, @StorePhone2, @StoreNotes, @SalesStore, @PurchasesStore, @CostAccount, @CompID, @BranchNo, @BranchNo);
     RETURN 1;
 END
 
@@ -3665,7 +3696,7 @@ CREATE PROCEDURE [dbo].[SP_GetLastSrl_Store]
     @BranchID int
 AS
 BEGIN
-    SELECT @StoreID = ISNULL(MAX(Store_ID), 0) + 1 FROM Stores WHERE CompID = @CompID AND BranchNo = @BranchID;
+    SELECT @StoreID = ISNULL(MAX(Store_ID), 0) FROM Stores WHERE CompID = @CompID AND BranchNo = @BranchID;
     SELECT @StoreID;
 END
 
@@ -4093,15 +4124,16 @@ CREATE PROCEDURE [dbo].[SP_Select_SubCategoryInformations_ByMainCatID] @CompID i
 AS
 BEGIN
     -- The ID and the two names come first: FillSubCategoryCombo and the product tree read them by position.
+    -- SelectAll_SubCategoryInformations passes no @CatNo: all the sub groups.
     SELECT Sub_Cat_ID, Sub_Cat_ADesc, Sub_Cat_EDesc, Cat_No, MainCategory_ID, Cat_EDesc, IsCombo, IsVisible, IsVisibleInPurchases, Sub_Cat_Image,
            Sub_Cat_Printer, Secondary_Printer, NumberOfPrint, ScreenNo, ShowOrderType, FromTime, ToTime, CompID, BranchID
-    FROM SubCategories WHERE MainCategory_ID = @CatNo AND CompID = @CompID AND BranchID = @BranchID ORDER BY Sub_Cat_ID;
+    FROM SubCategories WHERE (MainCategory_ID = @CatNo OR @CatNo IS NULL) AND CompID = @CompID AND BranchID = @BranchID ORDER BY Sub_Cat_ID;
 END
 GO
 CREATE PROCEDURE [dbo].[SP_GetLastSrl_SubCategory] @subCatID int = NULL OUTPUT, @CompID int = NULL, @BranchID int = NULL
 AS
 BEGIN
-    SELECT @subCatID = ISNULL(MAX(Sub_Cat_ID), 0) + 1 FROM SubCategories WHERE CompID = @CompID AND BranchID = @BranchID;
+    SELECT @subCatID = ISNULL(MAX(Sub_Cat_ID), 0) FROM SubCategories WHERE CompID = @CompID AND BranchID = @BranchID;
     SELECT @subCatID;
 END
 GO
@@ -4214,7 +4246,8 @@ BEGIN
     END
 END
 GO
--- Taxes (TaxData): @Type Select / SelectIsVisable / Insert (RETURN -1 duplicate name, 0 saved) / Update.
+-- Taxes (TaxData): @Type Select / SelectIsVisable / GetTax (by ID) / GetLastSrTax (the last number) /
+-- Insert (RETURN -1 duplicate name, 0 saved) / Update.
 CREATE PROCEDURE [dbo].[SP_SelectAll_TaxValues]
     @Type nvarchar(50) = NULL, @Tax_ID int = NULL, @TaxARDesc nvarchar(255) = NULL, @TAXEnDesc nvarchar(255) = NULL,
     @Tax_Value float = NULL, @CBISActive bit = NULL
@@ -4224,7 +4257,7 @@ BEGIN
     BEGIN
         IF EXISTS (SELECT 1 FROM Tax WHERE TaxARDesc = @TaxARDesc) RETURN -1;
         INSERT INTO Tax (Tax_ID, TaxARDesc, TAXEnDesc, Tax_Value, NORSANIAActive)
-        SELECT ISNULL(MAX(Tax_ID), 0) + 1, @TaxARDesc, @TAXEnDesc, @Tax_Value, @CBISActive FROM Tax;
+        VALUES (@Tax_ID, @TaxARDesc, @TAXEnDesc, @Tax_Value, @CBISActive);
         RETURN 0;
     END
     IF @Type = N'Update'
@@ -4236,6 +4269,10 @@ BEGIN
     -- FillTaxValueCombos reads the ID and the rate (the shown text the card's prices use) by position.
     IF @Type = N'SelectIsVisable'
         SELECT Tax_ID, Tax_Value, TaxARDesc, TAXEnDesc, NORSANIAActive FROM Tax WHERE NORSANIAActive = 1 ORDER BY Tax_ID;
+    ELSE IF @Type = N'GetTax'
+        SELECT * FROM Tax WHERE Tax_ID = @Tax_ID;
+    ELSE IF @Type = N'GetLastSrTax'
+        SELECT ISNULL(MAX(Tax_ID), 0) FROM Tax;
     ELSE
         SELECT * FROM Tax ORDER BY Tax_ID;
     RETURN 0;
@@ -4542,8 +4579,8 @@ BEGIN
     ORDER BY pt.Pymnt_Type_ID;
 END
 GO
--- Customer statement: invoices (debit) and receipt vouchers (credit) in date order; the second
--- result is the balance brought forward.
+-- Customer statement: invoices (debit) and receipt vouchers (credit) in date order, whole days from
+-- the first date to the last (vouchers keep their time); the second result is the balance brought forward.
 CREATE PROCEDURE [dbo].[SP_StatmentOfAccount]
     @Customer_No int = NULL, @FromDate datetime = NULL, @ToDate datetime = NULL, @BranchNo int = -1, @lang int = 0, @AllPaymentTypes bit = 1
 AS
@@ -4555,11 +4592,11 @@ BEGIN
     UNION ALL
     SELECT 2, v.Receipt_Voucher_ID, v.Receipt_Voucher_Date, v.Statment, v.Statment, CAST(0 AS float), v.Receipt_Voucher_Val
     FROM Receipt_Vouchers v
-    WHERE v.Receipt_From = @Customer_No AND v.Receipt_Voucher_Date BETWEEN @FromDate AND @ToDate AND (@BranchNo = -1 OR v.BranchID = @BranchNo)
+    WHERE v.Receipt_From = @Customer_No AND CAST(v.Receipt_Voucher_Date AS date) BETWEEN CAST(@FromDate AS date) AND CAST(@ToDate AS date) AND (@BranchNo = -1 OR v.BranchID = @BranchNo)
     ORDER BY DocDate, vType;
     SELECT ISNULL((SELECT SUM(m.Paid_Value) FROM MasterInvoice m WHERE m.Customer_No = @Customer_No AND m.Sell_Date < CAST(@FromDate AS date)
                    AND (@BranchNo = -1 OR m.Branch_No = @BranchNo) AND (@AllPaymentTypes = 1 OR m.payment_type_No = 7)), 0)
-         - ISNULL((SELECT SUM(v.Receipt_Voucher_Val) FROM Receipt_Vouchers v WHERE v.Receipt_From = @Customer_No AND v.Receipt_Voucher_Date < @FromDate
+         - ISNULL((SELECT SUM(v.Receipt_Voucher_Val) FROM Receipt_Vouchers v WHERE v.Receipt_From = @Customer_No AND v.Receipt_Voucher_Date < CAST(@FromDate AS date)
                    AND (@BranchNo = -1 OR v.BranchID = @BranchNo)), 0) AS OpeningBalance;
 END
 GO
