@@ -2746,6 +2746,10 @@ UPDATE SettingsProgram SET Status = N'5' WHERE ID = 135;
 UPDATE SettingsProgram SET Status = N'2' WHERE ID = 141;
 -- Setting 229 is the format of amounts (0.000 or 0.00 on the settings screen).
 UPDATE SettingsProgram SET Status = N'0.000' WHERE ID = 229;
+-- Settings 147 and 148 are the day's start and end (the settings screen's HH:mm boxes); the order
+-- screens read the day's orders between them, and the reports add them to their dates.
+UPDATE SettingsProgram SET Status = N'00:00' WHERE ID = 147;
+UPDATE SettingsProgram SET Status = N'23:59' WHERE ID = 148;
 INSERT INTO PaymentsTypes (Pymnt_Type_ID, ADesc, EDesc) VALUES
  (1, N'نقدي', N'Cash'), (2, N'نقدي 2', N'Cash 2'), (3, N'فيزا', N'Visa'), (4, N'ماستر', N'Master'),
  (5, N'شيك', N'Cheque'), (6, N'قسيمة هدية', N'Gift'), (7, N'آجل', N'Credit'), (8, N'متعدد', N'Multi'),
@@ -3732,8 +3736,8 @@ AS
 BEGIN
     IF EXISTS (SELECT 1 FROM [Suppliers] WHERE Sup_Name = @SupName AND CompID = @CompID AND BranchID = @BranchID)
         RETURN -1;
-    INSERT INTO [Suppliers] (Sup_ID, Sup_Name, Sup_Address, Sup_Phone1, Sup_Phone2, Sup_Fax, Sup_Email, Notes, Contact_Name, Contact_SSN, Contact_Mobile, Contact_Email, Sup_UnderTax, Sup_TaxNumber, DebtRoof, DebtCount, ShowUnbiddenValue, CompID, BranchID)
-    VALUES (@SupID, @SupName, @SupAddress, @SupPhone1, @SupPhone2, @SupFax, @SupEmail, @Notes, @ContactName, @ContactSSN, @ContactMobile, @ContactEmail, @Sup_UnderTax, @Sup_TaxNumber, @DebtRoof, @DebtCount, @ShowUnbiddenValue, @CompID, @BranchID);
+    INSERT INTO [Suppliers] (Sup_ID, Sup_Name, Sup_Address, Sup_Phone1, Sup_Phone2, Sup_Fax, Sup_Email, Notes, Contact_Name, Contact_SSN, Contact_Mobile, Contact_Email, Sup_UnderTax, Sup_TaxNumber, DebtRoof, DebtCount, ShowUnbiddenValue, CompID, BranchID, Acc)
+    VALUES (@SupID, @SupName, @SupAddress, @SupPhone1, @SupPhone2, @SupFax, @SupEmail, @Notes, @ContactName, @ContactSSN, @ContactMobile, @ContactEmail, @Sup_UnderTax, @Sup_TaxNumber, @DebtRoof, @DebtCount, @ShowUnbiddenValue, @CompID, @BranchID, @AccSupId);
     RETURN 0;
 END
 
