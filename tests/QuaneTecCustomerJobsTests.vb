@@ -119,6 +119,8 @@ Public Class QuaneTecCustomerJobsTests
                       plan.txtPremiumCounts.Text = "3"
                       Assert.Equal("100", plan.txtPremiumValue.Text)
                       plan.btn_Save.PerformClick()
+                      ' Opened from the menu, the window closes once the plan is saved.
+                      Assert.True(plan.IsDisposed OrElse Not plan.Visible)
                   End Using
                   Using statement As New Frm_Premiums
                       statement.Show()
