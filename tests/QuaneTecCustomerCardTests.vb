@@ -38,7 +38,7 @@ Public Class QuaneTecCustomerCardTests
     End Sub
 
     ' A customer saved on the card with a city and one of its regions is found again by part of its
-    ' name (the card's search) and shown with them, ready for Update.
+    ' name (the card's search) and shown with them, and changed.
     <Fact>
     Public Sub CustomerWithCityAndRegionIsFoundBySearch()
         POSDataAccess.CitiesData.AddCities(71, "Zarqa", "Zarqa", 1, 1)
@@ -63,7 +63,16 @@ Public Class QuaneTecCustomerCardTests
                       Assert.Equal("0796610071", card.txtCustPhone.Text)
                       Assert.Equal(72, CInt(card.Cmd_Region.SelectedValue))
                       Assert.True(card.btn_StripUpdate.Enabled)
+                      ' Changed: Save in update mode asks for activation first (in force on a new
+                      ' database), so the update behind it is called as Save calls it.
+                      card.btn_StripUpdate.PerformClick()
+                      card.txtCustName.Text = "Card customer Zaid Omar"
+                      WhenOpen(Of frm_Msg)(Sub(m) m.Close())
+                      CallPrivate(card, "UpdateRecord")
                   End Using
               End Sub)
+        Dim row = Customer.GetCustomerInformations_ByPhone("0796610071", 1, 1).Tables(0).Rows(0)
+        Assert.Equal("Card customer Zaid Omar", row("Cust_Name"))
+        Assert.Equal(72, CInt(db.Scalar("SELECT RegionID FROM Customers WHERE Cust_Phone = '0796610071'")))
     End Sub
 End Class
