@@ -2747,7 +2747,7 @@ UPDATE SettingsProgram SET Status = N'2' WHERE ID = 141;
 -- Setting 229 is the format of amounts (0.000 or 0.00 on the settings screen).
 UPDATE SettingsProgram SET Status = N'0.000' WHERE ID = 229;
 -- Settings 147 and 148 are the day's start and end (the settings screen's HH:mm boxes); the order
--- screens read the day's orders between them.
+-- screens read the day's orders between them, and the reports add them to their dates.
 UPDATE SettingsProgram SET Status = N'00:00' WHERE ID = 147;
 UPDATE SettingsProgram SET Status = N'23:59' WHERE ID = 148;
 INSERT INTO PaymentsTypes (Pymnt_Type_ID, ADesc, EDesc) VALUES
