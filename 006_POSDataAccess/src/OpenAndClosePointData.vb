@@ -18,9 +18,7 @@ Public Class OpenAndClosePointData
 
         objCommand.Parameters.AddWithValue("@POSNo", POSNo)
         objCommand.Parameters.AddWithValue("@OnDate", OnDate)
-        ' ToShortDateString formats by the current culture, so the text sent here depends on the
-        ' machine's regional settings.
-        objCommand.Parameters.AddWithValue("@OpenDate", Now.Date.ToShortDateString)
+        objCommand.Parameters.AddWithValue("@OpenDate", Now.Date)
         objCommand.Parameters.AddWithValue("@OpenTime", Date.Now)
         objCommand.Parameters.AddWithValue("@PosStatus", 0)
         objCommand.Parameters.AddWithValue("ReturnValue", ID)
@@ -53,7 +51,7 @@ Public Class OpenAndClosePointData
 
         objCommand.Parameters.AddWithValue("@POSNo", POSNo)
         objCommand.Parameters.AddWithValue("@OnDate", OnDate)
-        objCommand.Parameters.AddWithValue("@CloseDate", Now.Date.ToShortDateString)
+        objCommand.Parameters.AddWithValue("@CloseDate", Now.Date)
         objCommand.Parameters.AddWithValue("@CloseTime", Date.Now)
         objCommand.Parameters.AddWithValue("@PosStatus", 1)
 
