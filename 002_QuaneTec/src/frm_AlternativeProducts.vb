@@ -18,6 +18,7 @@ Public Class frm_AlternativeProducts
 
         Call SharedFunction.ChangeToolStripLanguage(ToolStrip1)
         Call Load_TreeProducts()  'to add items to treelist
+        Call DisableControls()
         If modGame.bSysIsAutoRepair Then
             ' Pins the top edge at 0 and keeps the current X.
             Me.StartPosition = FormStartPosition.Manual
@@ -69,8 +70,13 @@ Public Class frm_AlternativeProducts
     End Sub
 
 
-    Private Sub TreeUnit_AfterSelect(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs)
-
+    ''' <summary>An item chosen in the tree shows its code; one of its alternatives shows the pair, for Delete.</summary>
+    Private Sub TreeUnit_AfterSelect(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeProduct.AfterSelect
+        If e.Node.Level = 0 Then Exit Sub
+        DisableControls()
+        txtP_No1.Text = If(e.Node.Level = 1, e.Node.Tag, e.Node.Parent.Tag)
+        TextBox19.Text = If(e.Node.Level = 2, e.Node.Tag, "")
+        btn_StripDelete.Enabled = e.Node.Level = 2
     End Sub
 
 #Region "ToolStrip"
@@ -89,7 +95,9 @@ Public Class frm_AlternativeProducts
     End Sub
 
     Private Sub btnRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_StripRefresh.Click
-
+        DisableControls()
+        ClearComponetns()
+        Load_TreeProducts()
     End Sub
 
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_StripExit.Click
@@ -100,20 +108,47 @@ Public Class frm_AlternativeProducts
 
 #Region "Functions"
 
+    ''' <summary>Links the alternative code to the item, which must be a known item.</summary>
     Private Sub AddNewRecord()
-
-
+        If txtP_No1.Text.Trim = "" Then
+            ShowMessageFunction("PleaseEnterItemNo")
+            txtP_No1.Focus()
+            Exit Sub
+        End If
+        If txtP_EDesc1.Text = "" Then
+            ShowMessageFunction("ItemNotFound")
+            txtP_No1.Focus()
+            Exit Sub
+        End If
+        If TextBox19.Text.Trim = "" Then
+            ShowMessageFunction("Analternativesubstanceshouldbeintroduced")
+            TextBox19.Focus()
+            Exit Sub
+        End If
+        If New POSBuissnes.AlternativeItems().AddAlternativeItems(txtP_No1.Text.Trim, TextBox19.Text.Trim) = 1 Then
+            ShowMessageFunction("SavedSuccessfully")
+            DisableControls()
+            ClearComponetns()
+            Load_TreeProducts()
+        End If
     End Sub
 
 
+    ''' <summary>Removes the alternative shown from the item shown (chosen in the tree).</summary>
     Private Sub DeleteRecord()
-
-
+        If MessageBox.Show(ChangeMessages("AreyousureyouwanttoDelete"), ChangeMessages("DeleteRecord"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) <> DialogResult.Yes Then Exit Sub
+        POSBuissnes.AlternativeItems.RemoveAlternativeItems(txtP_No1.Text, TextBox19.Text)
+        ShowMessageFunction("DeleteSuccessfully")
+        ClearComponetns()
+        Load_TreeProducts()
+        EnableButtons()
     End Sub
 
     Private Sub EnableControls()
-
-
+        txtP_No1.Enabled = True
+        TextBox19.Enabled = True
+        DisableButtons()
+        txtP_No1.Focus()
     End Sub
 
     Private Sub EnableButtons()
@@ -125,7 +160,10 @@ Public Class frm_AlternativeProducts
     End Sub
 
     Private Sub DisableControls()
-
+        txtP_No1.Enabled = False
+        TextBox19.Enabled = False
+        txtP_EDesc1.Enabled = False
+        EnableButtons()
     End Sub
 
     ''' <summary>
@@ -140,14 +178,17 @@ Public Class frm_AlternativeProducts
     End Sub
 
     Private Sub ClearComponetns()
-
-
+        txtP_No1.Clear()
+        txtP_EDesc1.Clear()
+        TextBox19.Clear()
     End Sub
 
 #End Region
 
-    Private Sub txtUnitID_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
-
+    ''' <summary>The item's description follows its code, and stays empty for an unknown code.</summary>
+    Private Sub txtUnitID_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtP_No1.TextChanged
+        Dim dt As DataTable = POSBuissnes.Product.GetProductInformations_ByID(txtP_No1.Text.Trim, CompID, LocalBranchNo).Tables(0)
+        txtP_EDesc1.Text = If(dt.Rows.Count = 0, "", dt.Rows(0)(If(modGame.InterfaceLanguage = modGame.InterfaceArabic, "P_ADesc", "P_EDesc")).ToString)
     End Sub
 
     Private Sub frmAlternativeProducts_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
