@@ -39,6 +39,11 @@ Partial Public Class frmPurchase
             Thread.CurrentThread.CurrentUICulture = New CultureInfo("en")
         End If
         InitializeComponent()
+        ' Mono takes no LayoutSettings from a resource: the table gets the sales screen's columns and rows here.
+        For Each w In {55.0!, 45.0!} : TableLayoutPanel1.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, w)) : Next
+        For Each h In {12.0!, 30.0!, 23.0!, 17.0!, 18.0!} : TableLayoutPanel1.RowStyles.Add(New RowStyle(SizeType.Percent, h)) : Next
+        ' Mono lays the totals over the lines' panel, whose row span holds their cell; .NET moves them to the next free one.
+        TableLayoutPanel1.SetRow(Panel3, 3)
     End Sub
 
 #Region "Play Audio For Message "
