@@ -110,7 +110,7 @@ public class Tr
             case UnqualifiedJoin u: return Table(u.FirstTableReference) + (u.UnqualifiedJoinType == UnqualifiedJoinType.CrossJoin ? " CROSS JOIN " : u.UnqualifiedJoinType == UnqualifiedJoinType.OuterApply ? " LEFT JOIN " : " JOIN ") + Table(u.SecondTableReference) + (u.UnqualifiedJoinType == UnqualifiedJoinType.OuterApply ? " ON 1" : "");
             case QueryDerivedTable d: return "(" + Query(d.QueryExpression) + ")" + Alias(d);
             case JoinParenthesisTableReference p: return "(" + Table(p.Join) + ")";
-            case SchemaObjectFunctionTableReference f: return "(" + S.TableFunction(f.SchemaObject.BaseIdentifier.Value, f.Parameters.Select(E).ToList()) + ")" + (f.Alias != null ? Alias(f) : " AS " + Q(f.SchemaObject.BaseIdentifier.Value));
+            case SchemaObjectFunctionTableReference f: return "(" + S.TableFunction(f.SchemaObject.BaseIdentifier.Value, f.Parameters.Select(E).ToList(), this) + ")" + (f.Alias != null ? Alias(f) : " AS " + Q(f.SchemaObject.BaseIdentifier.Value));
             case VariableTableReference v: return Q(v.Variable.Name) + Alias(v);
             case InlineDerivedTable i:
                 return "(SELECT " + string.Join(", ", i.RowValues[0].ColumnValues.Select((c, k) => E(c) + " AS " + Q(i.Columns.Count > k ? i.Columns[k].Value : "c" + k)))
@@ -250,7 +250,12 @@ public class Tr
     static bool DateLike(string s) => Fn.TryDate(s, 0, out _) && !double.TryParse(s, out _);
     bool DateConst(ScalarExpression e) => e is StringLiteral s && DateLike(s.Value) || e is VariableReference v && S.VarValue(v.Name) is string vs && DateLike(vs);
     static bool BoolLit(ScalarExpression e) => e is StringLiteral s && (s.Value.Equals("true", StringComparison.OrdinalIgnoreCase) || s.Value.Equals("false", StringComparison.OrdinalIgnoreCase));
+    // A number compared with the text of LEFT or RIGHT is compared as a number: SQL Server converts the text (int ranks above nvarchar).
+    static bool NumLit(ScalarExpression e) => e is IntegerLiteral || e is NumericLiteral;
+    static bool LeftRight(ScalarExpression e) => e is LeftFunctionCall || e is RightFunctionCall ||
+        e is FunctionCall f && (f.FunctionName.Value.Equals("LEFT", StringComparison.OrdinalIgnoreCase) || f.FunctionName.Value.Equals("RIGHT", StringComparison.OrdinalIgnoreCase));
     string Cmp(ScalarExpression a, string op, ScalarExpression b) =>
+        NumLit(a) && LeftRight(b) || LeftRight(a) && NumLit(b) ? $"CAST({E(a)} AS NUMERIC) {op} CAST({E(b)} AS NUMERIC)" :
         (DateConst(a) && !DateConst(b)) || (DateConst(b) && !DateConst(a)) || BoolLit(a) != BoolLit(b) ? $"tsql_cmp({E(a)}, {E(b)}) {op} 0" : $"{E(a)} {op} {E(b)}";
     public string B(BooleanExpression b)
     {
