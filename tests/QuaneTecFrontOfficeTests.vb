@@ -129,4 +129,70 @@ Public Class QuaneTecFrontOfficeTests
         Assert.Equal(7.0, CDbl(db.Scalar("SELECT SUM(Qty * Sell_Price) FROM SlaveInv WHERE Ptoducts_Desc = N'Kofta'")))
         Assert.False(CBool(db.Scalar("SELECT Hold_Status FROM Hold_Table WHERE Hold_Number = 7")))
     End Sub
+
+    ' The sales screen's buttons bring their forms' results to the sale: the item picked in the search
+    ' by name is added, its serial ticked in the serial window is recorded with the invoice, and the
+    ' delivery time keyed on the payment's delay keypad is the sale's.
+    <Fact>
+    Public Sub ButtonsBringTheirFormsResultsToTheSale()
+        File.WriteAllText(Path.Combine(db.Folder, "pos.txt"), "1")
+        db.Scalar("INSERT INTO SubCategories (Sub_Cat_ID, Sub_Cat_ADesc, Sub_Cat_EDesc, Cat_No, IsVisible, IsCombo, CompID, BranchID) VALUES (96, N'Dairy', N'Dairy', 1, 1, 0, 1, 1)")
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_SubCat_No, P_Cat_No, P_Unit_No, P_Tax, P_Price1, P_Cost, P_Current_Qnty, P_IsActive, P_IsVisible, CompID, BranchID) VALUES (N'9601', N'9601', N'Labneh', N'Labneh', 96, 1, 1, 1, 2, 1, 10, 1, 1, 1, 1)")
+        db.Scalar("INSERT INTO SerialMove (SerialNumberID, Inv_No, Vou_No, Rinv_no, Prodact, RVou_No) VALUES (N'LB-7', 0, 5, 0, N'9601', 0)")
+        Dim time As String = ""
+        Screens.OnSta(Sub()
+                          Using frm As New frmFrontOffice
+                              frm.dtCashier = UserData.SelectUserInformations_ByIDAndPassword(1, "1", 1, 1).Tables(0)
+                              frm.Show()
+                              Screens.WhenOpen(Of frm_SearchAboutItemByPartOfName)(Sub(f)
+                                                                                      f.sBarcode = "9601"
+                                                                                      f.isDoneAndSave = True
+                                                                                      f.Close()
+                                                                                  End Sub)
+                              frm.btn_SearchAboutItemByName.PerformClick()
+                              Assert.Equal("Labneh", frm.nformationOFOrdersGV.Rows(0).Cells("Col_Column1").Value)
+                              Screens.WhenOpen(Of Frm_InvSerial)(Sub(f)
+                                                                     f.GV_Serial.Rows(0).Cells("SerialTran").Value = True
+                                                                     Screens.Press(f, "Btn_Save")
+                                                                 End Sub)
+                              frm.btn_Serial.PerformClick()
+                              Screens.WhenOpen(Of frmPayment2)(Sub(p)
+                                                                   Screens.WhenOpen(Of Frm_DelaySplash)(Sub(d)
+                                                                                                            d.dtpDriver.Value = Date.Today.AddDays(1)
+                                                                                                            Screens.Press(d, "Button1", "button2", "Button0", "Button0", "done")
+                                                                                                        End Sub)
+                                                                   p.btn_DelaySplash.PerformClick()
+                                                                   time = p.Drivertime
+                                                                   Screens.Press(p, "BtnCash", "btnDone")
+                                                               End Sub)
+                              frm.btn_Total.PerformClick()
+                              Assert.Equal(0, frm.nformationOFOrdersGV.Rows.Count)
+                          End Using
+                      End Sub)
+        Assert.Equal("12:00", time)
+        Assert.Equal(1, CInt(db.Scalar("SELECT COUNT(*) FROM SerialMove WHERE SerialNumberID = N'LB-7' AND Inv_No > 0")))
+    End Sub
+
+    ' A sale in auto-repair mode needs the customer's car: the car picked in the car search with its
+    ' odometer reading becomes the sale's car.
+    <Fact>
+    Public Sub CarPickedInTheCarSearchIsTheSalesCar()
+        db.Scalar("INSERT INTO CustomerCars (Cust_ID, Cust_CarNumber, CarOdometer, CreateDate, CompID, BranchID) VALUES (1, N'5512', N'1000', SYSDATETIME(), 1, 1)")
+        Screens.OnSta(Sub()
+                          Using frm As New frmFrontOffice
+                              frm.dtCashier = UserData.SelectUserInformations_ByIDAndPassword(1, "1", 1, 1).Tables(0)
+                              frm.Show()
+                              modGame.sCustomerCarNumber = ""
+                              Screens.WhenOpen(Of frmSearchAboutCarOfCustomer)(Sub(f)
+                                                                                   f.Txt_CurrentCounter.Text = "1200"
+                                                                                   Screens.CallPrivate(f, "Txt_CurrentCounter_KeyUp", f.Txt_CurrentCounter, New KeyEventArgs(Keys.Enter))
+                                                                                   f.Close()
+                                                                               End Sub)
+                              Screens.CallPrivate(frm, "CheckIfSelectCarOfCustomer")
+                              Assert.Equal("5512", modGame.sCustomerCarNumber)
+                              Assert.Equal("1200", frm.tbCurrentOdometer.Text)
+                              modGame.sCustomerCarNumber = ""
+                          End Using
+                      End Sub)
+    End Sub
 End Class

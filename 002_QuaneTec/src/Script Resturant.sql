@@ -5027,13 +5027,15 @@ BEGIN
     ORDER BY s.Sub_Cat_ID;
 END
 GO
--- Serial numbers: where a serial went (sales) and where it came from (purchases).
+-- Serial numbers of an item in stock: brought in on its card or a purchase (Vou_No) and not sold
+-- since (the item card lists them; the sales screen's serial window ticks them for a sale).
 CREATE PROCEDURE [dbo].[SP_SelectSerialMove] @Prodact nvarchar(255) = NULL
 AS
 BEGIN
-    SELECT sm.SerialNumberID, sm.Prodact, sm.Inv_No, m.Sell_Date AS Inv_Date, sm.Rinv_no, sm.Vou_No, sm.RVou_No
-    FROM SerialMove sm LEFT OUTER JOIN MasterInvoice m ON m.Invoice_No = sm.Inv_No
-    WHERE sm.Prodact = @Prodact AND ISNULL(sm.Inv_No, 0) <> 0
+    SELECT sm.SerialNumberID, sm.Prodact, sm.Vou_No
+    FROM SerialMove sm
+    WHERE sm.Prodact = @Prodact AND ISNULL(sm.Vou_No, 0) <> 0
+      AND NOT EXISTS (SELECT 1 FROM SerialMove s WHERE s.SerialNumberID = sm.SerialNumberID AND s.Prodact = sm.Prodact AND ISNULL(s.Inv_No, 0) <> 0)
     ORDER BY sm.SerialNumberID;
 END
 GO

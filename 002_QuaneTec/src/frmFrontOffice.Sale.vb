@@ -55,14 +55,20 @@ Partial Public Class frmFrontOffice
     End Function
 
     ''' <summary>
-    ''' In auto-repair mode a sale needs a car of the customer; without one the car screen opens.
+    ''' In auto-repair mode a sale needs a car of the customer; without one the cashier picks the
+    ''' car and its odometer reading, and its customer becomes the customer of the sale.
     ''' </summary>
     Private Function CheckIfSelectCarOfCustomer() As Boolean
         If sCustomerCarNumber = "" Then
-            Using frm As New frmSelectCarInformation
-                frm.nCustID = cmdCustumerName.SelectedValue
-                frm.sCarNumber = ""
+            Using frm As New frmSearchAboutCarOfCustomer
+                frm.nCutomerID = Val(cmdCustumerName.SelectedValue)
                 frm.ShowDialog()
+                If frm.isDoneAndSave AndAlso Val(frm.sCarNumber) > 0 Then
+                    sCustomerCarNumber = frm.sCarNumber
+                    cmdCustumerName.SelectedValue = frm.nCutomerID
+                    FillImageOfSelectedCar()
+                    tbCurrentOdometer.Text = frm.CurrentCounter
+                End If
             End Using
         End If
         Return sCustomerCarNumber <> ""

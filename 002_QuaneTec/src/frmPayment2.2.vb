@@ -632,9 +632,17 @@ Partial Public Class frmPayment2
         RefreshValues()
     End Sub
 
+    ''' <summary>The date and time the order is to be delivered, keyed on the delay keypad.</summary>
     Private Sub btn_DelaySplash_Click(sender As Object, e As EventArgs) Handles btn_DelaySplash.Click
-        DateEnter = Date.Now
-        TimerDelay.Start()
+        Using frm As New Frm_DelaySplash
+            frm.ShowDialog()
+            If frm.returnDate <> "" Then
+                DriverDate = CDate(frm.returnDate)
+                Drivertime = frm.returnVlue
+                dtpDriver.Value = DriverDate
+                mtbDriver.Text = Drivertime
+            End If
+        End Using
     End Sub
 
     ''' <summary>
