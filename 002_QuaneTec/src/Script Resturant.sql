@@ -2747,7 +2747,7 @@ UPDATE SettingsProgram SET Status = N'2' WHERE ID = 141;
 -- Setting 229 is the format of amounts (0.000 or 0.00 on the settings screen).
 UPDATE SettingsProgram SET Status = N'0.000' WHERE ID = 229;
 -- Settings 147 and 148 are the day's start and end (the settings screen's HH:mm boxes); the order
--- screens read the day's orders between them.
+-- screens read the day's orders between them, and the reports add them to their dates.
 UPDATE SettingsProgram SET Status = N'00:00' WHERE ID = 147;
 UPDATE SettingsProgram SET Status = N'23:59' WHERE ID = 148;
 INSERT INTO PaymentsTypes (Pymnt_Type_ID, ADesc, EDesc) VALUES
@@ -3013,7 +3013,8 @@ CREATE PROCEDURE [dbo].[SP_GetLastSrl_UserGroup]
     @UserGroupID int OUTPUT
 AS
 BEGIN
-    SELECT @UserGroupID = ISNULL(MAX(UserGroup_ID), 0) + 1 FROM [UserGroups];
+    -- The last number: the user groups' card adds one for a new group.
+    SELECT @UserGroupID = ISNULL(MAX(UserGroup_ID), 0) FROM [UserGroups];
     SELECT @UserGroupID;
 END
 
@@ -3735,8 +3736,8 @@ AS
 BEGIN
     IF EXISTS (SELECT 1 FROM [Suppliers] WHERE Sup_Name = @SupName AND CompID = @CompID AND BranchID = @BranchID)
         RETURN -1;
-    INSERT INTO [Suppliers] (Sup_ID, Sup_Name, Sup_Address, Sup_Phone1, Sup_Phone2, Sup_Fax, Sup_Email, Notes, Contact_Name, Contact_SSN, Contact_Mobile, Contact_Email, Sup_UnderTax, Sup_TaxNumber, DebtRoof, DebtCount, ShowUnbiddenValue, CompID, BranchID)
-    VALUES (@SupID, @SupName, @SupAddress, @SupPhone1, @SupPhone2, @SupFax, @SupEmail, @Notes, @ContactName, @ContactSSN, @ContactMobile, @ContactEmail, @Sup_UnderTax, @Sup_TaxNumber, @DebtRoof, @DebtCount, @ShowUnbiddenValue, @CompID, @BranchID);
+    INSERT INTO [Suppliers] (Sup_ID, Sup_Name, Sup_Address, Sup_Phone1, Sup_Phone2, Sup_Fax, Sup_Email, Notes, Contact_Name, Contact_SSN, Contact_Mobile, Contact_Email, Sup_UnderTax, Sup_TaxNumber, DebtRoof, DebtCount, ShowUnbiddenValue, CompID, BranchID, Acc)
+    VALUES (@SupID, @SupName, @SupAddress, @SupPhone1, @SupPhone2, @SupFax, @SupEmail, @Notes, @ContactName, @ContactSSN, @ContactMobile, @ContactEmail, @Sup_UnderTax, @Sup_TaxNumber, @DebtRoof, @DebtCount, @ShowUnbiddenValue, @CompID, @BranchID, @AccSupId);
     RETURN 0;
 END
 
@@ -4123,9 +4124,10 @@ CREATE PROCEDURE [dbo].[SP_Select_SubCategoryInformations_ByMainCatID] @CompID i
 AS
 BEGIN
     -- The ID and the two names come first: FillSubCategoryCombo and the product tree read them by position.
+    -- SelectAll_SubCategoryInformations passes no @CatNo: all the sub groups.
     SELECT Sub_Cat_ID, Sub_Cat_ADesc, Sub_Cat_EDesc, Cat_No, MainCategory_ID, Cat_EDesc, IsCombo, IsVisible, IsVisibleInPurchases, Sub_Cat_Image,
            Sub_Cat_Printer, Secondary_Printer, NumberOfPrint, ScreenNo, ShowOrderType, FromTime, ToTime, CompID, BranchID
-    FROM SubCategories WHERE MainCategory_ID = @CatNo AND CompID = @CompID AND BranchID = @BranchID ORDER BY Sub_Cat_ID;
+    FROM SubCategories WHERE (MainCategory_ID = @CatNo OR @CatNo IS NULL) AND CompID = @CompID AND BranchID = @BranchID ORDER BY Sub_Cat_ID;
 END
 GO
 CREATE PROCEDURE [dbo].[SP_GetLastSrl_SubCategory] @subCatID int = NULL OUTPUT, @CompID int = NULL, @BranchID int = NULL
