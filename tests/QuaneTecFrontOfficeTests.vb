@@ -132,41 +132,46 @@ Public Class QuaneTecFrontOfficeTests
         Assert.False(CBool(db.Scalar("SELECT Hold_Status FROM Hold_Table WHERE Hold_Number = 7")))
     End Sub
 
-    ' The close cash (the sales screen's GetCashBox, frmReceiptCash) counts today's cash sales of
-    ' the cashier's point: a sale of 32.50 paid in cash raises the cash to hand over by 32.50.
+    ' The sales screen's close cash (GetCashBox, then printZcash) on one frmReceiptCash: a sale of
+    ' 32.50 paid in cash raises the cash to hand over by 32.50 and is on the day's Z report.
     <Fact>
-    Public Sub CloseCashCountsTheCashTakenToday()
-        Dim cash = Function()
-                       Dim box As Double = 0
-                       Screens.OnSta(Sub() box = CDbl(GetType(frmReceiptCash).GetMethod("GetCashBox", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(New frmReceiptCash, Nothing)))
-                       Return box
-                   End Function
+    Public Sub CloseCashCountsTheCashTakenAndPrintsTheZReport()
         db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_Tax, P_Price1, P_IsActive, CompID, BranchID) VALUES (N'9481', N'9481', N'Lemonade', N'Lemonade', 1, 32.5, 1, 1, 1)")
-        Dim before = cash()
+        Dim spool = NewSpool(), before As Double, after As Double
         Screens.OnSta(Sub()
                           Using frm As New frmFrontOffice
                               frm.dtCashier = UserData.SelectUserInformations_ByIDAndPassword(1, "1", 1, 1).Tables(0)
                               frm.Show()
+                              before = CashBox(frm)
                               frm.tbBarCode.Text = "9481"
                               frm.AddProductToGVByBarcode(False)
                               Screens.WhenOpen(Of frmPayment2)(Sub(p) Screens.Press(p, "BtnCash", "btnDone"))
                               frm.btn_Total.PerformClick()
+                              after = CashBox(frm)
+                              Dim day = GetType(frmFrontOffice).Assembly.GetType("QuaneTec.variables")
+                              Screens.CallPrivate(frm, "printZcash", day.GetField("userFdate").GetValue(Nothing), day.GetField("userTdate").GetValue(Nothing),
+                                                  day.GetField("userFtime").GetValue(Nothing), day.GetField("userTtime").GetValue(Nothing), 1, 1)
                           End Using
                       End Sub)
-        Assert.Equal(before + 32.5, cash(), 2)
+        Assert.Equal(before + 32.5, after, 2)
+        Dim z = File.ReadAllText(Directory.GetFiles(spool, "*SelesZByDayAr2*").Single())
+        Assert.Contains("| 32.5 |", z)
     End Sub
 
     ' A customer numbered as the customer card numbers a new one buys on credit: the invoice is
-    ' booked to that customer, not to the cash customer (the save books customer 2 as 1).
+    ' booked to that customer, not to the cash customer (the save books customer 2 as 1), and
+    ' the close cash's drawer total does not count it.
     <Fact>
     Public Sub CreditSaleIsBookedToTheCustomer()
         Dim id = POSBuissnes.Customer.GetMaxCustID(1, 1) + 1
         db.Scalar("INSERT INTO Customers (Cust_ID, Cust_Name, Cust_Grp_No, Cust_Status_No, CompID, BranchID) VALUES (" & id & ", N'Credit Omar', 1, 1, 1, 1)")
         db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_Tax, P_Price1, P_IsActive, CompID, BranchID) VALUES (N'9491', N'9491', N'Falafel', N'Falafel', 1, 6, 1, 1, 1)")
+        Dim before As Double, after As Double
         Screens.OnSta(Sub()
                           Using frm As New frmFrontOffice
                               frm.dtCashier = UserData.SelectUserInformations_ByIDAndPassword(1, "1", 1, 1).Tables(0)
                               frm.Show()
+                              before = CashBox(frm)
                               frm.cmdCustumerName.SelectedValue = id
                               frm.tbBarCode.Text = "9491"
                               frm.AddProductToGVByBarcode(False)
@@ -175,8 +180,10 @@ Public Class QuaneTecFrontOfficeTests
                                                                    Screens.Press(p, "btnDone")
                                                                End Sub)
                               frm.btn_Total.PerformClick()
+                              after = CashBox(frm)
                           End Using
                       End Sub)
+        Assert.Equal(before, after, 2)
         Assert.Equal(id, CInt(db.Scalar("SELECT Customer_No FROM MasterInvoice m INNER JOIN SlaveInv s ON s.Inv_No = m.Invoice_No WHERE s.Item_Barcode = N'9491'")))
     End Sub
 
@@ -203,4 +210,9 @@ Public Class QuaneTecFrontOfficeTests
         End Try
         Assert.Contains("doc=OpenDrawer", File.ReadAllText(Path.Combine(spool, "cashdrawer.log")))
     End Sub
+
+    ' The close cash's drawer total, as the sales screen reads it before closing.
+    Private Shared Function CashBox(ByVal frm As frmFrontOffice) As Double
+        Return CDbl(GetType(frmFrontOffice).GetMethod("GetCashBox", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(frm, Nothing))
+    End Function
 End Class

@@ -395,15 +395,20 @@ Partial Public Class frmFrontOffice
         End If
     End Sub
 
+    ''' <summary>
+    ''' The close cash's figures (its times, cash total and opening value) stay on one frmReceiptCash
+    ''' from GetCashBox to the Z report that printZcash prints from them.
+    ''' </summary>
+    Private ReceiptCash As frmReceiptCash
+
     Private Function GetCashBox() As Double
-        Using frm As New frmReceiptCash
-            Return frm.GetCashBox()
-        End Using
+        ReceiptCash = New frmReceiptCash
+        Return ReceiptCash.GetCashBox()
     End Function
 
     Private Sub printZcash(ByVal userFdate, ByVal userTdate, ByVal userFtime, ByVal userTtime, ByVal Capten_No, ByVal Pno)
-        Using frm As New frmReceiptCash
-            frm.printZcash(userFdate, userTdate, userFtime, userTtime, Capten_No, Pno)
+        Using ReceiptCash
+            ReceiptCash.printZcash(userFdate, userTdate, userFtime, userTtime, Capten_No, Pno)
         End Using
     End Sub
 

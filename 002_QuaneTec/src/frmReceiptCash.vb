@@ -98,10 +98,10 @@ Public Class frmReceiptCash
         userTtime = EndTime
         Dim payVal As Double = 0
         For i = 0 To dtAllMasterInvoice.Rows.Count - 1
-            ' Only rows with an empty CardType count as cash in the drawer. Card payments stay out
-            ' of CashInvoice.
+            ' Only rows with an empty CardType count as cash in the drawer. Card payments and credit
+            ' sales (payment type 7) stay out of CashInvoice, as in the Z report's total.
             If dtAllMasterInvoice.Rows(i)("CardType").ToString = "" Then
-                If dtAllMasterInvoice.Rows(i)("CardType").ToString = "" Then
+                If dtAllMasterInvoice.Rows(i)("payment_type_No").ToString <> 7 Then
                     CashInvoice = Val(CashInvoice) + Val(dtAllMasterInvoice.Rows(i)("Paid_Value"))
                 End If
             End If
@@ -269,7 +269,7 @@ Public Class frmReceiptCash
         FillGV_AllMasterInvoice(variables.userTdate, variables.userTdate, userFtime, userTtime, Capten_No, Pno) ' cash Total
 
 
-        FilldataMasterReturnProducts(userFdate, userTdate, userFtime, userTtime, Capten_No, Pno)
+        FilldataMasterReturnProducts(variables.userFdate, variables.userTdate, userFtime, userTtime, Capten_No, Pno)
         Dim form As New QuaneTec.frmCrystal_ReportsViewer
         Dim dt As New DataTable
         Dim dtZdiscount As New DataTable
@@ -352,9 +352,9 @@ Public Class frmReceiptCash
         Dim TotalSaleInvoice As String
         CashInvoice = "0.000"
         dtAllMasterInvoice = New DataTable
-        dtAllMasterInvoice = POSBuissnes.SalesReportMaker.dtAllMasterInvoices(userFdate, userTdate, StartTime, EndTime, Capten_No, -1, -1, -1, -1, -1, -1, True, Val("") / 100, Val("") / 100, Pno, -1, -1, "Invoice_No", "", 0, 0, 0, 0, -1, -1, 0)
+        dtAllMasterInvoice = POSBuissnes.SalesReportMaker.dtAllMasterInvoices(True, userFdate, userTdate, StartTime, EndTime, Capten_No, -1, -1, -1, -1, -1, -1, Val("") / 100, Val("") / 100, Pno, -1, -1, "Invoice_No", "", 0, 0, 0, 0, -1, -1, 0)
         Dim dtAllCostAndTotalPayment As DataTable = New DataTable
-        dtAllCostAndTotalPayment = SalesReportUI.dtAllCostAndTotalPayment(userFdate, userTdate, StartTime, EndTime, Capten_No, -1, -1, -1, -1, -1, -1, True, Val("") / 100, Val("") / 100, Pno, -1, 0, False, -1, "Invoice_No", 0)
+        dtAllCostAndTotalPayment = SalesReportUI.dtAllCostAndTotalPayment(userFdate, userTdate, StartTime, EndTime, Capten_No, -1, -1, -1, -1, -1, "Select All", Val("") / 100, Val("") / 100, Pno, modGame.CompanyIncludeTax, modGame.SalePriceType, -1, False, -1, "Invoice_No", 0)
         POSBuissnes.SalesReportMaker.dtAllCostAndTotalValueOfReturnProduct(userFdate, userTdate, StartTime, EndTime, TotalRetuensProfit, TotalReturnsValue, TotalReturnsValueWithTax, TotalReturnCost, Capten_No, modGame.CompanyIncludeTax, modGame.SalePriceType, -1, -1, -1, -1, -1, -1, -1, 0)
 
 
@@ -393,8 +393,7 @@ Public Class frmReceiptCash
 
             Dim TotalSaleInvoiceValue As Double = 0S
             For i = 0 To dtAllMasterInvoice.Rows.Count - 1
-                ' Here rows with payment_type_No 7 are also left out of CashInvoice, which
-                ' GetCashBox does not do.
+                ' Credit sales (payment_type_No 7) are left out of CashInvoice, as in GetCashBox.
                 If (dtAllMasterInvoice.Rows(i)("CardType").ToString = "" And dtAllMasterInvoice.Rows(i)("payment_type_No").ToString <> 7) Then
                     CashInvoice = Val(CashInvoice) + Val(dtAllMasterInvoice.Rows(i)("Paid_Value").ToString)
                 End If

@@ -17,8 +17,8 @@ Public Module variables
     Public BlackSetting As Integer
     Public BlackStart As Integer = 1000
 
-    ' Cash closing: from and to date and time, as text.
-    Public userFdate As String, userTdate As String, userFtime As String, userTtime As String
+    ' Cash closing: from and to date and time, which the Z report formats as dates and times.
+    Public userFdate As Date, userTdate As Date, userFtime As Date, userTtime As Date
 
     ' Hold table and waiter of the current sale.
     Public WaterID As Integer, TabelSetNo As Integer, mTabel As Integer
