@@ -2747,7 +2747,7 @@ UPDATE SettingsProgram SET Status = N'2' WHERE ID = 141;
 -- Setting 229 is the format of amounts (0.000 or 0.00 on the settings screen).
 UPDATE SettingsProgram SET Status = N'0.000' WHERE ID = 229;
 -- Settings 147 and 148 are the day's start and end (the settings screen's HH:mm boxes); the order
--- screens read the day's orders between them.
+-- screens read the day's orders between them, and the reports add them to their dates.
 UPDATE SettingsProgram SET Status = N'00:00' WHERE ID = 147;
 UPDATE SettingsProgram SET Status = N'23:59' WHERE ID = 148;
 INSERT INTO PaymentsTypes (Pymnt_Type_ID, ADesc, EDesc) VALUES
@@ -3736,8 +3736,8 @@ AS
 BEGIN
     IF EXISTS (SELECT 1 FROM [Suppliers] WHERE Sup_Name = @SupName AND CompID = @CompID AND BranchID = @BranchID)
         RETURN -1;
-    INSERT INTO [Suppliers] (Sup_ID, Sup_Name, Sup_Address, Sup_Phone1, Sup_Phone2, Sup_Fax, Sup_Email, Notes, Contact_Name, Contact_SSN, Contact_Mobile, Contact_Email, Sup_UnderTax, Sup_TaxNumber, DebtRoof, DebtCount, ShowUnbiddenValue, CompID, BranchID)
-    VALUES (@SupID, @SupName, @SupAddress, @SupPhone1, @SupPhone2, @SupFax, @SupEmail, @Notes, @ContactName, @ContactSSN, @ContactMobile, @ContactEmail, @Sup_UnderTax, @Sup_TaxNumber, @DebtRoof, @DebtCount, @ShowUnbiddenValue, @CompID, @BranchID);
+    INSERT INTO [Suppliers] (Sup_ID, Sup_Name, Sup_Address, Sup_Phone1, Sup_Phone2, Sup_Fax, Sup_Email, Notes, Contact_Name, Contact_SSN, Contact_Mobile, Contact_Email, Sup_UnderTax, Sup_TaxNumber, DebtRoof, DebtCount, ShowUnbiddenValue, CompID, BranchID, Acc)
+    VALUES (@SupID, @SupName, @SupAddress, @SupPhone1, @SupPhone2, @SupFax, @SupEmail, @Notes, @ContactName, @ContactSSN, @ContactMobile, @ContactEmail, @Sup_UnderTax, @Sup_TaxNumber, @DebtRoof, @DebtCount, @ShowUnbiddenValue, @CompID, @BranchID, @AccSupId);
     RETURN 0;
 END
 
@@ -5029,13 +5029,15 @@ BEGIN
     ORDER BY s.Sub_Cat_ID;
 END
 GO
--- Serial numbers: where a serial went (sales) and where it came from (purchases).
+-- Serial numbers of an item in stock: brought in on its card or a purchase (Vou_No) and not sold
+-- since (the item card lists them; the sales screen's serial window ticks them for a sale).
 CREATE PROCEDURE [dbo].[SP_SelectSerialMove] @Prodact nvarchar(255) = NULL
 AS
 BEGIN
-    SELECT sm.SerialNumberID, sm.Prodact, sm.Inv_No, m.Sell_Date AS Inv_Date, sm.Rinv_no, sm.Vou_No, sm.RVou_No
-    FROM SerialMove sm LEFT OUTER JOIN MasterInvoice m ON m.Invoice_No = sm.Inv_No
-    WHERE sm.Prodact = @Prodact AND ISNULL(sm.Inv_No, 0) <> 0
+    SELECT sm.SerialNumberID, sm.Prodact, sm.Vou_No
+    FROM SerialMove sm
+    WHERE sm.Prodact = @Prodact AND ISNULL(sm.Vou_No, 0) <> 0
+      AND NOT EXISTS (SELECT 1 FROM SerialMove s WHERE s.SerialNumberID = sm.SerialNumberID AND s.Prodact = sm.Prodact AND ISNULL(s.Inv_No, 0) <> 0)
     ORDER BY sm.SerialNumberID;
 END
 GO
