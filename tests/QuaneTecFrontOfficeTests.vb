@@ -205,13 +205,15 @@ Public Class QuaneTecFrontOfficeTests
     End Sub
 
     ' The sales screen's buttons bring their forms' results to the sale: the item picked in the search
-    ' by name is added, its serial ticked in the serial window is recorded with the invoice, and the
-    ' delivery time keyed on the payment's delay keypad is the sale's.
+    ' by name is added, its serial ticked in the serial window is recorded with the invoice, the
+    ' customer saved on the card is the sale's and the delivery time keyed on the payment's delay
+    ' keypad is the sale's.
     <Fact>
     Public Sub ButtonsBringTheirFormsResultsToTheSale()
         File.WriteAllText(Path.Combine(db.Folder, "pos.txt"), "1")
         db.Scalar("INSERT INTO SubCategories (Sub_Cat_ID, Sub_Cat_ADesc, Sub_Cat_EDesc, Cat_No, IsVisible, IsCombo, CompID, BranchID) VALUES (96, N'Dairy', N'Dairy', 1, 1, 0, 1, 1)")
         db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_SubCat_No, P_Cat_No, P_Unit_No, P_Tax, P_Price1, P_Cost, P_Current_Qnty, P_IsActive, P_IsVisible, CompID, BranchID) VALUES (N'9601', N'9601', N'Labneh', N'Labneh', 96, 1, 1, 1, 2, 1, 10, 1, 1, 1, 1)")
+        db.Scalar("INSERT INTO Customers (Cust_ID, Cust_Name, Cust_Grp_No, Cust_Status_No, CompID, BranchID, Register_Date) VALUES (96, N'Rana', 1, 1, 1, 1, GETDATE())")
         db.Scalar("INSERT INTO SerialMove (SerialNumberID, Inv_No, Vou_No, Rinv_no, Prodact, RVou_No) VALUES (N'LB-7', 0, 5, 0, N'9601', 0)")
         Dim time As String = ""
         Screens.OnSta(Sub()
@@ -230,6 +232,13 @@ Public Class QuaneTecFrontOfficeTests
                                                                      Screens.Press(f, "Btn_Save")
                                                                  End Sub)
                               frm.btn_Serial.PerformClick()
+                              Screens.WhenOpen(Of frm_Customer)(Sub(c)
+                                                                    c.CustomerIDReturn = "96"
+                                                                    c.isDoneAndSave = True
+                                                                    c.Close()
+                                                                End Sub)
+                              frm.Btn_Customer.PerformClick()
+                              Assert.Equal("Rana", frm.cmdCustumerName.Text)
                               Screens.WhenOpen(Of frmPayment2)(Sub(p)
                                                                    Screens.WhenOpen(Of Frm_DelaySplash)(Sub(d)
                                                                                                             d.dtpDriver.Value = Date.Today.AddDays(1)
