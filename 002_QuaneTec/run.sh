@@ -3,7 +3,8 @@
 # from its output folder under Xvfb (or on $DISPLAY when one is set). A new working folder gets the
 # files that an installation brings: pos.txt (point 1), "Setup mass.txt" (1: run the first-run
 # wizard, which creates the database on the SQL Server stand-in and writes CS.txt),
-# LoginLanguage.txt (1 English, 2 Arabic) and Tos.txt ("server" only on the head-office machine).
+# LoginLanguage.txt (1 English, 2 Arabic), Tos.txt ("server" only on the head-office machine) and
+# water.txt (1 limits each waiter to his own tables).
 # The program writes and reads dates day first, as the tills' regional format does: en-GB here.
 set -euo pipefail
 root="$(cd "$(dirname "$0")/.." && pwd)"
@@ -13,6 +14,7 @@ cd "$root/002_QuaneTec/src/bin/Debug"
 [ -f pos.txt ] || printf '1' > pos.txt
 [ -f "Setup mass.txt" ] || printf '1' > "Setup mass.txt"
 [ -f Tos.txt ] || printf 'till' > Tos.txt
+[ -f water.txt ] || printf '0' > water.txt
 [ -f LoginLanguage.txt ] || printf '%s' "${POS_LANGUAGE:-1}" > LoginLanguage.txt
 export LANG=en_GB.UTF-8 MONO_IOMAP=all PATH="$root/stubs/Programs:$PATH" POS_SPOOL="${POS_SPOOL:-$PWD/spool}"
 cp -f "$root/stubs/Programs/opendrw" . 2>/dev/null || true

@@ -126,9 +126,11 @@ Public Class Frm_BatchNoSearch
         Reference_Id = dtBatchNo.Rows(gvMassIntegration.CurrentRow.Index()).Item("Reference_Id")
         Inv_No = dtBatchNo.Rows(gvMassIntegration.CurrentRow.Index()).Item("Invoice_No")
         Inv_NoIntegration = dtBatchNo.Rows(gvMassIntegration.CurrentRow.Index()).Item("Inv_NoIntegration")
-        ' Must be set before Dispose so FormClosed keeps the chosen Inv_No instead of zeroing it.
+        ' Must be set before Close so FormClosed keeps the chosen Inv_No instead of zeroing it.
+        ' Close, not Dispose, ends the dialog: Mono leaves the owner disabled after a Dispose
+        ' inside ShowDialog. The caller disposes it.
         gvMassclick = True
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub btn_Print_Click(sender As Object, e As EventArgs) Handles btn_Print.Click

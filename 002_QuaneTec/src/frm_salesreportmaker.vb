@@ -223,9 +223,10 @@ Partial Public Class frm_salesreportmaker
     ''' slip there follows setting 250, as on the day's invoices.
     ''' </summary>
     Private Sub btn_BatchNoSearch_Click(sender As Object, e As EventArgs) Handles btn_BatchNoSearch.Click
-        Dim frm As New Frm_BatchNoSearch(Val(arrSetting(249)) <> 0)
-        frm.ShowDialog()
-        InvBatchNo = frm.Inv_No
+        Using frm As New Frm_BatchNoSearch(Val(arrSetting(249)) <> 0)
+            frm.ShowDialog()
+            InvBatchNo = frm.Inv_No
+        End Using
         btnRefresh_Click(sender, e)
     End Sub
 
