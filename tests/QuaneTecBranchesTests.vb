@@ -37,6 +37,29 @@ Public Class QuaneTecBranchesTests
         End Try
     End Sub
 
+    ' The head office's login, with branch 2 beside its own branch and the head office found on
+    ' this machine, lists its users (the trial's dialogs closed as they come).
+    <Fact>
+    Public Sub HeadOfficeLoginWithABranchListsItsUsers()
+        Screens.OnSta(Sub()
+                          Dim closer As New System.Windows.Forms.Timer With {.Interval = 200}
+                          AddHandler closer.Tick, Sub()
+                                                      For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(o) Not TypeOf o Is frm_Login AndAlso o.Modal).ToList()
+                                                          f.Close()
+                                                      Next
+                                                  End Sub
+                          closer.Start()
+                          Using login As New frm_Login
+                              login.Show()
+                              closer.Stop()
+                              Assert.Contains("admin", login.cmdUsersName.Items.Cast(Of DataRowView)().Select(Function(r) r("User_Login_Name").ToString()))
+                          End Using
+                      End Sub)
+        ' The login leaves a reader of pos.txt open, which the next tests write.
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
+    End Sub
+
     ' The branches' update, with branch 2 and the items ticked, puts the head office's items in
     ' the branch's database.
     <Fact>

@@ -3945,9 +3945,11 @@ CREATE PROCEDURE [dbo].[SP_InsertData]
 AS
 BEGIN
     DELETE FROM Branchs WHERE CompID = 1 AND BranchNo = 1;
-    INSERT INTO Branchs (BranchNo, CompID, BranchNameAr, BranchNameEn, BranchNote, CompNote, DBName, IPAdress, LocalBranch,
+    -- No server password is known at install: Pass is empty text, which the login decrypts once
+    -- the company has more than one branch.
+    INSERT INTO Branchs (BranchNo, CompID, BranchNameAr, BranchNameEn, BranchNote, CompNote, DBName, IPAdress, Pass, LocalBranch,
                          BranchType, SalesStore, PurchasesStore, AdmainPoint, AlterNativePoint, IsConnected)
-    VALUES (1, 1, @ComputerName, @ComputerName, N'1', @CompNote, @DBName, @IPAdress, 1, 1, 1, 1, 1, 1, 0);
+    VALUES (1, 1, @ComputerName, @ComputerName, N'1', @CompNote, @DBName, @IPAdress, N'', 1, 1, 1, 1, 1, 1, 0);
 END
 GO
 -- Customers (CustomerData): RETURN 0 saved, -1 the name is already used.
