@@ -55,14 +55,20 @@ Partial Public Class frmFrontOffice
     End Function
 
     ''' <summary>
-    ''' In auto-repair mode a sale needs a car of the customer; without one the car screen opens.
+    ''' In auto-repair mode a sale needs a car of the customer; without one the cashier picks the
+    ''' car and its odometer reading, and its customer becomes the customer of the sale.
     ''' </summary>
     Private Function CheckIfSelectCarOfCustomer() As Boolean
         If sCustomerCarNumber = "" Then
-            Using frm As New frmSelectCarInformation
-                frm.nCustID = cmdCustumerName.SelectedValue
-                frm.sCarNumber = ""
+            Using frm As New frmSearchAboutCarOfCustomer
+                frm.nCutomerID = Val(cmdCustumerName.SelectedValue)
                 frm.ShowDialog()
+                If frm.isDoneAndSave AndAlso Val(frm.sCarNumber) > 0 Then
+                    sCustomerCarNumber = frm.sCarNumber
+                    cmdCustumerName.SelectedValue = frm.nCutomerID
+                    FillImageOfSelectedCar()
+                    tbCurrentOdometer.Text = frm.CurrentCounter
+                End If
             End Using
         End If
         Return sCustomerCarNumber <> ""
@@ -395,15 +401,20 @@ Partial Public Class frmFrontOffice
         End If
     End Sub
 
+    ''' <summary>
+    ''' The close cash's figures (its times, cash total and opening value) stay on one frmReceiptCash
+    ''' from GetCashBox to the Z report that printZcash prints from them.
+    ''' </summary>
+    Private ReceiptCash As frmReceiptCash
+
     Private Function GetCashBox() As Double
-        Using frm As New frmReceiptCash
-            Return frm.GetCashBox()
-        End Using
+        ReceiptCash = New frmReceiptCash
+        Return ReceiptCash.GetCashBox()
     End Function
 
     Private Sub printZcash(ByVal userFdate, ByVal userTdate, ByVal userFtime, ByVal userTtime, ByVal Capten_No, ByVal Pno)
-        Using frm As New frmReceiptCash
-            frm.printZcash(userFdate, userTdate, userFtime, userTtime, Capten_No, Pno)
+        Using ReceiptCash
+            ReceiptCash.printZcash(userFdate, userTdate, userFtime, userTtime, Capten_No, Pno)
         End Using
     End Sub
 
