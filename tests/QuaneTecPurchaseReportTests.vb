@@ -71,4 +71,77 @@ Public Class QuaneTecPurchaseReportTests
                           End Using
                       End Sub)
     End Sub
+    ' A purchase invoice of two items from a supplier, closed on the payment window, raises their
+    ' stock by what was bought; a purchase return takes it out again.
+    <Fact>
+    Public Sub PurchaseRaisesTheStockAndItsReturnLowersIt()
+        db.Scalar("INSERT INTO Suppliers (Sup_ID, Sup_Name, CompID, BranchID) VALUES (85, N'Mills', 1, 1)")
+        db.Scalar("INSERT INTO MainCategories (Cat_ID, Cat_ADesc, Cat_EDesc, CompID, BranchID) VALUES (85, N'Grain', N'Grain', 1, 1)")
+        db.Scalar("INSERT INTO SubCategories (Sub_Cat_ID, Sub_Cat_ADesc, Sub_Cat_EDesc, Cat_No, CompID, BranchID) VALUES (85, N'Oats', N'Oats', 85, 1, 1)")
+        For Each code In {"8501", "8502"}
+            db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_SubCat_No, P_Cat_No, P_Unit_No, P_Tax, P_Price1, P_Cost, P_Current_Qnty, P_IsActive, CompID, BranchID) VALUES (N'" & code & "', N'" & code & "', N'Oats', N'Oats', 85, 85, 1, 1, 5, 2, 10, 1, 1, 1)")
+        Next
+        db.Scalar("UPDATE UserPremissions SET DeleteItemOfGrid_Password = N'' WHERE User_ID = 1")
+        For Each voucher In {1, 5}
+            Screens.OnSta(Sub()
+                              Using frm As New frmPurchase
+                                  frm.dtCashier = User.GetUserInformations_ByIDAndPassword(1, "1", 1, 1).Tables(0)
+                                  frm.Show()
+                                  frm.cmbSuppliersNames.SelectedValue = 85
+                                  For Each code In {"8501", "8502"}
+                                      frm.tbBarCode.Text = code
+                                      frm.AddProductToGVByBarcode(False)
+                                  Next
+                                  Screens.WhenOpen(Of frmPayment3)(Sub(p)
+                                                                       p.cmbVoucherType.SelectedValue = voucher
+                                                                       p.btn_Done.PerformClick()
+                                                                   End Sub)
+                                  frm.btnTotal.PerformClick()
+                              End Using
+                          End Sub)
+            Assert.Equal(If(voucher = 1, 11, 10), CInt(db.Scalar("SELECT SUM(P_Current_Qnty) / 2 FROM Products WHERE P_Barcode IN (N'8501', N'8502')")))
+        Next
+        ' The day's purchases list both vouchers, and the invoice prints both of its items.
+        Dim listed As DataRow() = Nothing
+        Screens.OnSta(Sub()
+                          Using f As New frm_AllPurchasesOfTheCurrentDay
+                              f.Show()
+                              listed = CType(f.gvAllMasterPurchases.DataSource, DataTable).Select("Sup_Name = 'Mills'")
+                          End Using
+                      End Sub)
+        Assert.Equal(2, listed.Length)
+        Assert.Equal(2, Purchase.PrintPurchases(CInt(listed(1)("Purchase_No"))).Rows.Count)
+    End Sub
+
+    ' The batch-number search of the sales tab hands the invoice of the card payment double-clicked
+    ' there to the report's batch filter: the report lists that invoice alone, and its spend per
+    ' visitor, with no visitor counts on the day's invoices, is a number.
+    <Fact>
+    Public Sub BatchNumberSearchFiltersTheReportToThePaymentsInvoice()
+        Dim lines As New DataTable
+        For Each c In {"IndexRow", "IsReplP1P2", "SalePrice", "P2", "Tax", "Barcode", "ItemName", "G_ID", "Unit_No", "Quantity", "Services", "P_Cost", "Discount", "OfferQty", "OfferPrice", "P_ID"}
+            lines.Columns.Add(c)
+        Next
+        lines.Rows.Add(1, False, 5, 5, 0, "8403", "Oil", 1, 1, 1, 0, 2, 0, 0, 0, "8403")
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_SubCat_No, P_Cat_No, P_Unit_No, P_Tax, P_Price1, P_Cost, P_Current_Qnty, CompID, BranchID) VALUES (N'8403', N'8403', N'Oil', N'Oil', 1, 1, 1, 1, 5, 2, 10, 1, 1)")
+        For Each no In {8403, 8404}
+            Call New POSDataAccess.InvoiceDataAcces().AddNew_MasterInvoice(no, Date.Today, Date.Now, 1, 1, 1, 1, 1, 1, 1, Date.Today.Year, 10, 1, 1, 1, -1, "-1", "-1", "-1", -1, -1, 5, "-1",
+                                                                      lines, "", "", "", "", "", "", "0", 1, 0, "", 0, 1, 1, -1, False, "0", False)
+        Next
+        db.Scalar("INSERT INTO MasterInvoiceIntegration (Invoice_No, BatchNum, Inv_NoIntegration, Reference_Id, TransactionType, TransDateTime) VALUES (8404, 84, N'T84', N'R84', N'Sale', GETDATE())")
+        Screens.OnSta(Sub()
+                          Using frm As New frm_salesreportmaker
+                              frm.Show()
+                              frm.RB_FullSearch.Checked = True
+                              Screens.WhenOpen(Of Frm_BatchNoSearch)(Sub(f)
+                                                                         f.txtBatchNo.Text = "84"
+                                                                         f.btn_Search.PerformClick()
+                                                                         Screens.CallPrivate(f.gvMassIntegration, "OnCellDoubleClick", New DataGridViewCellEventArgs(0, 0))
+                                                                     End Sub)
+                              frm.btn_BatchNoSearch.PerformClick()
+                              Assert.Equal({8404}, CType(frm.gvAllMasterInvoice.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) CInt(r("Invoice_No"))))
+                              Assert.Matches("^[0-9.,]+$", frm.lblAvgConPerson.Text)
+                          End Using
+                      End Sub)
+    End Sub
 End Class

@@ -55,14 +55,20 @@ Partial Public Class frmFrontOffice
     End Function
 
     ''' <summary>
-    ''' In auto-repair mode a sale needs a car of the customer; without one the car screen opens.
+    ''' In auto-repair mode a sale needs a car of the customer; without one the cashier picks the
+    ''' car and its odometer reading, and its customer becomes the customer of the sale.
     ''' </summary>
     Private Function CheckIfSelectCarOfCustomer() As Boolean
         If sCustomerCarNumber = "" Then
-            Using frm As New frmSelectCarInformation
-                frm.nCustID = cmdCustumerName.SelectedValue
-                frm.sCarNumber = ""
+            Using frm As New frmSearchAboutCarOfCustomer
+                frm.nCutomerID = Val(cmdCustumerName.SelectedValue)
                 frm.ShowDialog()
+                If frm.isDoneAndSave AndAlso Val(frm.sCarNumber) > 0 Then
+                    sCustomerCarNumber = frm.sCarNumber
+                    cmdCustumerName.SelectedValue = frm.nCutomerID
+                    FillImageOfSelectedCar()
+                    tbCurrentOdometer.Text = frm.CurrentCounter
+                End If
             End Using
         End If
         Return sCustomerCarNumber <> ""
@@ -74,7 +80,7 @@ Partial Public Class frmFrontOffice
     Private Sub CheckLessLimitOfRequest(ByVal RemainingQty As Object, ByVal MinQty As Object, ByVal ItemName As Object)
         If IsDBNull(MinQty) OrElse IsDBNull(RemainingQty) Then Exit Sub
         If Val(RemainingQty.ToString) <= Val(MinQty.ToString) Then
-            If Not ProductNameOutlimitOfRequest.Contains(ItemName.ToString) Then
+            If InStr(ProductNameOutlimitOfRequest, ItemName.ToString) = 0 Then
                 ProductNameOutlimitOfRequest &= ItemName.ToString & vbCrLf
             End If
             btn_Alart.Visible = True
@@ -341,15 +347,26 @@ Partial Public Class frmFrontOffice
     End Sub
 
     ''' <summary>
-    ''' Opens the sizes and flavours of the item and adds the chosen one.
+    ''' Opens the sizes and flavours of the item and adds the chosen one: the line takes the
+    ''' picker's name, and the chosen flavours' prices on top of the item's price.
     ''' </summary>
     Private Sub GetTheFlavorsItemSize(ByVal ItemID As Object)
         modGame.nProductID = ItemID
+        ' The picker adds the flavours' prices to this base, so its total is theirs alone.
+        dMaxDiscountForSelectedItem = 0
         Using Frm_x As New frm_Flavors()
             Frm_x.ShowDialog()
             If Frm_x.bIsSaveClick AndAlso Frm_x.sNewBarcode <> "" Then
                 tbBarCode.Text = Frm_x.sNewBarcode
                 AddProductToGVByBarcode(False)
+                Dim row As DataRow = dtsAllTable.Tables(0).Rows(SelectedRowIndex)
+                Dim extra As Double = Val(Frm_x.TotalFlavors)
+                row("ItemName") = Frm_x.sNewName
+                row("SalePrice") += extra / (1 + row("Tax"))
+                row("UnitPriceWithTDS") += extra
+                row("TaxV") += row("Quantity") * (extra - extra / (1 + row("Tax")))
+                row("TotalPrice") += row("Quantity") * extra
+                MoneyRequired()
             End If
         End Using
     End Sub
@@ -357,7 +374,20 @@ Partial Public Class frmFrontOffice
 
 #Region "Printing and the cash box"
     Private Sub PrintTheLastInvoice(ByVal R_ID As Integer, ByVal CloseTable As Boolean, ByVal PosNo As Integer, ByVal InvoiceNo As Integer, ByVal PremiumTotal As Double)
-        PrintCrystalReport.PrintTheLastInvoiceBySetting(OrderNumberingMethode, PrintToA4, PosNo, True, R_ID, CloseTable, CompanyIncludeTax, False, dTotalPrice, bSysIsAutoRepair, sCustomerCarNumber, InvoiceNo, -1)
+        PrintCrystalReport.PrintTheLastInvoiceBySetting(OrderNumberingMethode, PrintToA4, PosNo, True, R_ID, CloseTable, CompanyIncludeTax, False, PremiumTotal, bSysIsAutoRepair, sCustomerCarNumber, InvoiceNo, -1)
+    End Sub
+
+    ''' <summary>
+    ''' Prints the invoice that ProceduresPostAddingTheNewInvoice has just saved, from the copies it
+    ''' made of its point, number and total; then the table is released as after an update's print.
+    ''' </summary>
+    Private Sub BackgroundWorker1_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
+        PrintTheLastInvoice(nR_ID, CloseTable, Xipoint_No, XiInv_No, XInvoiceTotal)
+    End Sub
+
+    Private Sub BackgroundWorker1_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
+        nR_ID = -1
+        CloseTable = False
     End Sub
 
     ''' <summary>
@@ -371,15 +401,20 @@ Partial Public Class frmFrontOffice
         End If
     End Sub
 
+    ''' <summary>
+    ''' The close cash's figures (its times, cash total and opening value) stay on one frmReceiptCash
+    ''' from GetCashBox to the Z report that printZcash prints from them.
+    ''' </summary>
+    Private ReceiptCash As frmReceiptCash
+
     Private Function GetCashBox() As Double
-        Using frm As New frmReceiptCash
-            Return frm.GetCashBox()
-        End Using
+        ReceiptCash = New frmReceiptCash
+        Return ReceiptCash.GetCashBox()
     End Function
 
     Private Sub printZcash(ByVal userFdate, ByVal userTdate, ByVal userFtime, ByVal userTtime, ByVal Capten_No, ByVal Pno)
-        Using frm As New frmReceiptCash
-            frm.printZcash(userFdate, userTdate, userFtime, userTtime, Capten_No, Pno)
+        Using ReceiptCash
+            ReceiptCash.printZcash(userFdate, userTdate, userFtime, userTtime, Capten_No, Pno)
         End Using
     End Sub
 

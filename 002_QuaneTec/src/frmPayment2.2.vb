@@ -597,11 +597,12 @@ Partial Public Class frmPayment2
     End Sub
 
     ''' <summary>
-    ''' A card way asks for the card to be swiped.
+    ''' A card way asks for the card to be swiped and is the invoice's card type; cash and credit
+    ''' leave the card type empty, as the cash box and the reports count them.
     ''' </summary>
     Private Sub cmbcreditCardType_SelectedValueChanged(sender As Object, e As EventArgs) Handles cmbcreditCardType.SelectedValueChanged
         If cmbcreditCardType.SelectedValue Is Nothing OrElse TypeOf cmbcreditCardType.SelectedValue Is DataRowView Then Exit Sub
-        CardType = cmbcreditCardType.SelectedValue.ToString
+        CardType = If(IsCardType(cmbcreditCardType.SelectedValue), cmbcreditCardType.SelectedValue.ToString, "")
         lbl_Swipe.Visible = IsCardType(cmbcreditCardType.SelectedValue)
         Txt_payment.Focus()
     End Sub
@@ -632,9 +633,17 @@ Partial Public Class frmPayment2
         RefreshValues()
     End Sub
 
+    ''' <summary>The date and time the order is to be delivered, keyed on the delay keypad.</summary>
     Private Sub btn_DelaySplash_Click(sender As Object, e As EventArgs) Handles btn_DelaySplash.Click
-        DateEnter = Date.Now
-        TimerDelay.Start()
+        Using frm As New Frm_DelaySplash
+            frm.ShowDialog()
+            If frm.returnDate <> "" Then
+                DriverDate = CDate(frm.returnDate)
+                Drivertime = frm.returnVlue
+                dtpDriver.Value = DriverDate
+                mtbDriver.Text = Drivertime
+            End If
+        End Using
     End Sub
 
     ''' <summary>
