@@ -34,6 +34,15 @@ Public Class Frm_EditPrice
         ChangeLanguage(Me)
     End Sub
 
+    ''' <summary>
+    ''' Each category link opens the screen of its list, then the lists are read anew.
+    ''' </summary>
+    Private Sub ll_SubCat_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles ll_SubCat.LinkClicked, ll_MainCat.LinkClicked
+        Dim frm As Form = If(sender Is ll_SubCat, DirectCast(New frm_SubCategory, Form), New frm_MainCategory)
+        frm.ShowDialog()
+        FrmEditPrice_Load(sender, e)
+    End Sub
+
     Private Sub TextBox1_KeyDown(sender As Object, e As KeyEventArgs) Handles txtprice.KeyDown
 
     End Sub

@@ -4955,15 +4955,15 @@ BEGIN
     ORDER BY c.Cust_Name;
 END
 GO
--- Sales per customer between two dates (@Type: payment type, -1 all; @Cust -1 all).
-CREATE PROCEDURE [dbo].[SP_InvoicCust] @date1 datetime = NULL, @date2 datetime = NULL, @Type int = -1, @Cust int = -1, @BranchNo int = -1
+-- Sales per customer between two dates (@Type: payment type, '' or -1 all, as the data layer sends ''; @Cust -1 all).
+CREATE PROCEDURE [dbo].[SP_InvoicCust] @date1 datetime = NULL, @date2 datetime = NULL, @Type nvarchar(20) = '', @Cust int = -1, @BranchNo int = -1
 AS
 BEGIN
     SELECT m.Invoice_No, m.Sell_Date, CONVERT(nvarchar(15), m.Sell_Time, 8) AS Sell_Time, c.Cust_ID, c.Cust_Name, pt.ADesc, pt.EDesc, m.Paid_Value
     FROM MasterInvoice m INNER JOIN Customers c ON c.Cust_ID = m.Customer_No
     LEFT OUTER JOIN PaymentsTypes pt ON pt.Pymnt_Type_ID = m.payment_type_No
     WHERE m.Sell_Date BETWEEN CAST(@date1 AS date) AND CAST(@date2 AS date)
-      AND (ISNULL(@Type, -1) = -1 OR m.payment_type_No = @Type) AND (ISNULL(@Cust, -1) = -1 OR m.Customer_No = @Cust)
+      AND (ISNULL(@Type, '') IN ('', '-1') OR m.payment_type_No = @Type) AND (ISNULL(@Cust, -1) = -1 OR m.Customer_No = @Cust)
       AND (ISNULL(@BranchNo, -1) = -1 OR m.Branch_No = @BranchNo)
     ORDER BY c.Cust_Name, m.Sell_Time;
 END

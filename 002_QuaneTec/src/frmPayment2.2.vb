@@ -652,6 +652,22 @@ Partial Public Class frmPayment2
         gvGift.Visible = CB_GiftVoucher.Checked
     End Sub
 
+    ''' <summary>
+    ''' As on the first payment screen: the tax-free customer's document image, chosen from a file.
+    ''' </summary>
+    Private Sub btnTaxFreeImage_Click(sender As Object, e As EventArgs) Handles btnTaxFreeImage.Click
+        With OpenFileDialog1
+            .CheckFileExists = True
+            .ShowReadOnly = False
+            .Filter = "Bitmap |*.bmp| JPG | *.jpg | GIF | *.gif | All Files|*.*"
+            .FilterIndex = 4
+            If .ShowDialog() = Windows.Forms.DialogResult.OK Then
+                txtLogoPath.Text = .FileName
+                imgCompay.Image = Image.FromFile(.FileName)
+            End If
+        End With
+    End Sub
+
     Private Sub tbTaxFree_TextChanged(sender As Object, e As EventArgs) Handles tbTaxFree.TextChanged
         sTaxFreeN = tbTaxFree.Text.Trim
     End Sub

@@ -372,6 +372,16 @@ Public Class frm_CreditCustomer
         CreditA4.Dispose()
     End Sub
 
+    ''' <summary>
+    ''' The customer's receipts (All: every customer's) between the deposit dates, with their total.
+    ''' </summary>
+    Private Sub btn_DepositReport_Click(sender As Object, e As EventArgs) Handles btn_DepositReport.Click
+        Dim frm As New frmCrystal_ReportsViewer
+        frm.r = PrintCrystalReport.PrintDepositeReport(CombCustomer.SelectedValue, dtpDepositeFrom.Value, dtpDepositeTo.Value, Val(lblTotalDeposite.Text))
+        frm.ShowDialog()
+        frm.Dispose()
+    End Sub
+
     Private Sub btn_RceiptV_Click(sender As Object, e As EventArgs) Handles btn_RceiptV.Click
         Dim Rec As New frm_ReceiptVoucher
         Rec.ShowDialog()

@@ -200,6 +200,17 @@ Partial Public Class frm_Products
             End If
         End If
     End Sub
+    ''' <summary>
+    ''' As the sub-category link: the main categories' screen, then the main categories anew.
+    ''' </summary>
+    Private Sub ll_MainCat_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles ll_MainCat.LinkClicked
+        If IsLoaded("frm_MainCategory") = False Then
+            Dim fm As New frm_MainCategory
+            fm.ShowDialog()
+            gModule.FillMainCategoryCombo(cmbMainCatName, CInt(cmbBranches.SelectedValue))
+            Load_TreeProducts()
+        End If
+    End Sub
     Private Sub ll_SubCat_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles ll_SubCat.LinkClicked
         ' The guard stops a second sub-category window from opening. ShowDialog blocks, so the
         ' combo and tree reload only after it closes, and sub categories added there then appear.

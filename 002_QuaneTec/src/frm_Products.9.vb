@@ -105,7 +105,7 @@ Partial Public Class frm_Products
         End If
     End Sub
 
-    Private Sub Button9_Click_1(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Button9_Click_1(ByVal sender As Object, ByVal e As EventArgs) Handles Btn_ItemsTrans.Click
         Dim DT As New DataTable
 
         DT.Columns.Add("Barcode")

@@ -30,6 +30,14 @@ Public Class frm_customeraccount
 
 
     End Sub
+    ''' <summary>
+    ''' As the customer card's link: the customer groups' screen, then the groups anew.
+    ''' </summary>
+    Private Sub ll_CustGroup_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles ll_CustGroup.LinkClicked
+        Dim frm As New frm_InvoiceCustomerGroup
+        frm.ShowDialog()
+        FillCustomerGroupsCombos(cmbCustGrp)
+    End Sub
     Public Sub FillCustomerGroupsCombos(cmb As ComboBox)
         Dim dsCustomerGroups As DataSet
         dsCustomerGroups = CustomerGroup.GetAll_CustomerGroupInformations(CompID, LocalBranchNo)

@@ -418,7 +418,7 @@ Partial Public Class frm_salesreportmaker
 
     End Sub
 
-    Private Sub Button1_Click_3(sender As Object, e As EventArgs)
+    Private Sub Button1_Click_3(sender As Object, e As EventArgs) Handles btn_TaxTransfer.Click
         AllowToClick = Not (AllowToClick)
         Dim Rpoerfrm As New frmCrystal_ReportsViewer
         Dim dt As New DataTable
@@ -432,7 +432,7 @@ Partial Public Class frm_salesreportmaker
         AllowToClick = Not (AllowToClick)
 
     End Sub
-    Private Sub btn_taxReturn_Click(sender As Object, e As EventArgs)
+    Private Sub btn_taxReturn_Click(sender As Object, e As EventArgs) Handles btn_ReturnTaxTransfer.Click
         If gvAllMasterInvoice.Rows.Count > 0 Then
             If AllowToClick Then
 
@@ -515,7 +515,7 @@ Partial Public Class frm_salesreportmaker
         VisibleKeyBoard()
     End Sub
 
-    Private Sub Button1_Click_2(sender As Object, e As EventArgs)
+    Private Sub Button1_Click_2(sender As Object, e As EventArgs) Handles btn_taxOld.Click
         Dim c As New frmCrystal_ReportsViewer
 
         c.r = POSBuissnes.PrintCrystalReport.printtax(dtpStartDate.Value.ToShortDateString, dtpEndDate.Value.ToShortDateString, mtbStartTime.Text.Trim(), mtbEndTime.Text.Trim(), -1)

@@ -84,7 +84,7 @@ Partial Public Class frm_salesreportmaker
         PrintCrystalReport.r_BranchID = cmd_Branch.SelectedValue
     End Sub
 
-    Private Sub Btn_Show_Click(sender As Object, e As EventArgs)
+    Private Sub Btn_Show_Click(sender As Object, e As EventArgs) Handles btn_SalesProducts.Click
         Dim Frm As New frm_SearchAboutItemByPartOfName("", False, 1)
         Frm.ShowDialog()
         ' The search form's result is used only when it was confirmed. Clearing the grids keeps
@@ -274,7 +274,7 @@ Partial Public Class frm_salesreportmaker
         End If
     End Sub
 
-    Private Sub Button5_Click_1(sender As Object, e As EventArgs)
+    Private Sub Button5_Click_1(sender As Object, e As EventArgs) Handles btn_SalesAccordingDate.Click
         Gv_SalesHors.DataSource = Nothing
         Gv_SalesHorsPredicted.DataSource = Nothing
         Try
@@ -425,7 +425,7 @@ Partial Public Class frm_salesreportmaker
     ''' <summary>
     ''' Draws one line per month, with day of month on X, so months overlay on one 1-31 axis.
     ''' </summary>
-    Private Sub Btn_Chart_Click(sender As Object, e As EventArgs)
+    Private Sub Btn_Chart_Click(sender As Object, e As EventArgs) Handles Btn_MonthChart.Click
         Chart4.Visible = True
         Chart4.Series.Clear()
 

@@ -365,7 +365,7 @@ Partial Public Class frm_salesreportmaker
 
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs)
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click, btn_SalesProductbygroup.Click
         If gvAllMasterInvoice.Rows.Count > 0 Then
             If AllowToClick = True Then
                 AllowToClick = Not AllowToClick

@@ -266,7 +266,7 @@ Partial Public Class frm_salesreportmaker
     ''' <summary>
     ''' Prints every invoice in the grid in the chosen layout and marks each one as printed.
     ''' </summary>
-    Private Sub Button1_Click_1(sender As Object, e As EventArgs)
+    Private Sub Button1_Click_1(sender As Object, e As EventArgs) Handles btn_PrintAllInv.Click
 
 
         Dim Inv_Print As New Frm_InvPrinting

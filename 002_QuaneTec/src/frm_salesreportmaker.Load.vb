@@ -61,6 +61,14 @@ Partial Public Class frm_salesreportmaker
         FillList(cmdPoints, SalesReportMaker.dtAllPointInformation(), Points, "Point_ID")
         FillList(CombPointNameReturnProduct, SalesReportMaker.dtAllPointInformation(), Points, "Point_ID")
         FillList(cmdOrderType, SalesReportMaker.dtGetOrderType(), OrderTypes, "No")
+        ' The stock count takes 0 as every category and a branch number for its branch report; the
+        ' sales by group take -1 as every store.
+        FillList(ComMain, Store.SelectAll_MainCategoriesInformations(CompID, LocalBranchNo).Tables(0), "Cat_EDesc", "Cat_ID", 0)
+        FillList(CmbSub, SalesReportMaker.dtGroupItemInformation(), "Sub_Cat_EDesc", "Sub_Cat_ID", 0)
+        FillList(Cmb_StoreQty, Store.GetAll_StoreInformations(CompID, LocalBranchNo).Tables(0), "Store_EName", "Store_ID")
+        CmbStoreJard.DisplayMember = "BranchNameEn"
+        CmbStoreJard.ValueMember = "BranchNo"
+        CmbStoreJard.DataSource = Branchs.GetAll_BranchsInformations(CompID)
 
         ' The invoice lines are cleared when a range has no invoice, so the table is there first.
         dtSlaveInv = New DataTable
@@ -119,6 +127,47 @@ Partial Public Class frm_salesreportmaker
         If Not IsNumeric(cmbSalesMan.SelectedValue) OrElse Not IsNumeric(CmbOrderType.SelectedValue) Then Exit Sub
         Using FM As New frmCrystal_ReportsViewer()
             FM.r = PrintCrystalReport.PrintSalesMan(D1.Value.ToShortDateString, D2.Value.ToShortDateString, T1.Text, T2.Text, CmbOrderType.SelectedValue, cmbSalesMan.SelectedValue, "Invoice_No")
+            FM.ShowDialog()
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' The movements of the serial number typed for the item number typed, on the serials tab.
+    ''' </summary>
+    Private Sub btn_SerialPrint_Click(sender As Object, e As EventArgs) Handles btn_SerialPrint.Click
+        Using FM As New frmCrystal_ReportsViewer()
+            FM.r = PrintCrystalReport.PrinSerial(txtSerial.Text.Trim, txtBarcod.Text.Trim)
+            FM.ShowDialog()
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' The stock count of every item (each item's own quantity) of the chosen main and sub category
+    ''' (All: every one) on A4.
+    ''' </summary>
+    Private Sub Btn_JardPrint1_Click(sender As Object, e As EventArgs) Handles Btn_JardPrint1.Click
+        Using FM As New frmCrystal_ReportsViewer()
+            FM.r = PrintCrystalReport.PrintJardA4(CmbSub.SelectedValue, ComMain.SelectedValue, True)
+            FM.ShowDialog()
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Each item's quantities bought, sold and returned in the chosen branch between the two dates.
+    ''' </summary>
+    Private Sub Btn_JardPrint2_Click(sender As Object, e As EventArgs) Handles Btn_JardPrint2.Click
+        Using FM As New frmCrystal_ReportsViewer()
+            FM.r = PrintCrystalReport.QtyOneStore(CmbStoreJard.SelectedValue, JardD1.Value, JardD2.Value)
+            FM.ShowDialog()
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' The invoices of the chosen customer and payment type (All: every one) in the range.
+    ''' </summary>
+    Private Sub btn_SalesCustomers_Click(sender As Object, e As EventArgs) Handles btn_SalesCustomers.Click
+        Using FM As New frmCrystal_ReportsViewer()
+            FM.r = PrintCrystalReport.SP_invoice(cmdCustomers.SelectedValue, dtpStartDate.Value, dtpEndDate.Value, -1, cmdPaymentType.SelectedValue)
             FM.ShowDialog()
         End Using
     End Sub

@@ -548,7 +548,7 @@ Partial Public Class frm_salesreportmaker
         FillGV_AllMasterInvoice()
     End Sub
 
-    Private Sub btnShortTaxReport_Click(sender As Object, e As EventArgs)
+    Private Sub btnShortTaxReport_Click(sender As Object, e As EventArgs) Handles btn_RelatedItem.Click
         If gvAllMasterInvoice.Rows.Count > 0 Then
             If AllowToClick Then
 

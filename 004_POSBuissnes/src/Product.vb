@@ -826,7 +826,7 @@ Public Class Product
     ''' MasterStore defaults to False when the caller leaves it out.
     ''' </summary>
     Public Shared Function QtyInStore(ByVal P_SubCat_No As Integer, ByVal Cat_No As Integer, Optional ByVal MasterStore As Boolean = False) As DataSet
-        Return ProductData.QtyInStore(P_SubCat_No, Cat_No, MasterStore, PrintCrystalReport.r_BranchID)
+        Return ProductData.QtyInStore(P_SubCat_No, Cat_No, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID, MasterStore)
     End Function
     Public Shared Function AvaragP(ByVal Store As Integer, ByVal Barcod As String) As DataSet
         Return ProductData.AvaragP(Store, Barcod, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)

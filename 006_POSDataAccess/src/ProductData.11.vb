@@ -85,9 +85,9 @@ Partial Public Class ProductData
         Return Fill("SELECT BranchNo, CompID FROM Stores WHERE Store_ID = @StoreNo", "@StoreNo", StoreNo)
     End Function
 
-    ''' <summary>The stores that hold multi-store quantities.</summary>
+    ''' <summary>The stores (StoreNo) that hold multi-store quantities.</summary>
     Public Shared Function GetStoreInMultQty() As DataTable
-        Return Fill("SELECT DISTINCT Stores.Store_ID, Stores.Store_AName, Stores.Store_EName FROM Stores INNER JOIN MultiStoreQuantity ON MultiStoreQuantity.StoreNo = Stores.Store_ID")
+        Return Fill("SELECT DISTINCT MultiStoreQuantity.StoreNo, Stores.Store_AName, Stores.Store_EName FROM Stores INNER JOIN MultiStoreQuantity ON MultiStoreQuantity.StoreNo = Stores.Store_ID")
     End Function
 
     Public Shared Function GetCostInProdect(ByVal P_ID As Integer, ByVal CompID As Integer, ByVal BranchID As Integer) As DataTable
