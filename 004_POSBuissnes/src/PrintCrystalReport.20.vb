@@ -49,7 +49,7 @@ Partial Public Class PrintCrystalReport
                         ' name with an empty secondary name.
                         If [sub] = 0 Then
                             'Primary
-                            POSDataAccess.PrintCrystalReportDataAcces.Get_LastInvoiceInformation(nOrderNumber, dtReport, PosNo, SubCategoryForInvoice.Rows([sub]).Item("Sub_Cat_Printer").ToString, "", -1, 0)
+                            POSDataAccess.PrintCrystalReportDataAcces.Get_LastInvoiceInformation(nOrderNumber, dtReport, PosNo, SubCategoryForInvoice.Rows([sub]).Item("Sub_Cat_Printer").ToString, "", -1, 0, r_CompID, r_BranchID)
                             If dtReport.Rows.Count > 0 Then
                                 Dim rpt As New ReportDocument()
                                 Dim rptdoc As AutoInvoiceCrystal = New AutoInvoiceCrystal()
@@ -207,7 +207,7 @@ Partial Public Class PrintCrystalReport
                             ' prints.
                             If SubCategoryForInvoice.Rows([sub]).Item("Sub_Cat_Printer").ToString <> SubCategoryForInvoice.Rows([sub] - 1).Item("Sub_Cat_Printer").ToString Then
                                 'primary
-                                POSDataAccess.PrintCrystalReportDataAcces.Get_LastInvoiceInformation(nOrderNumber, dtReport, PosNo, SubCategoryForInvoice.Rows([sub]).Item("Sub_Cat_Printer").ToString, "", -1, 0)
+                                POSDataAccess.PrintCrystalReportDataAcces.Get_LastInvoiceInformation(nOrderNumber, dtReport, PosNo, SubCategoryForInvoice.Rows([sub]).Item("Sub_Cat_Printer").ToString, "", -1, 0, r_CompID, r_BranchID)
                                 If dtReport.Rows.Count > 0 Then
                                     Dim rpt As New ReportDocument()
                                     ' This path builds InvoiceCrystal/InvoiceCrystalArabic; every
@@ -327,7 +327,7 @@ Partial Public Class PrintCrystalReport
                             ' filter arguments are reversed here: the primary name is empty and
                             ' the secondary name is passed.
                             If [sub] = 0 Then
-                                POSDataAccess.PrintCrystalReportDataAcces.Get_LastInvoiceInformation(nOrderNumber, dtReport, PosNo, "", SubCategoryForInvoice.Rows([sub]).Item("Secondary_Printer").ToString, -1, 0)
+                                POSDataAccess.PrintCrystalReportDataAcces.Get_LastInvoiceInformation(nOrderNumber, dtReport, PosNo, "", SubCategoryForInvoice.Rows([sub]).Item("Secondary_Printer").ToString, -1, 0, r_CompID, r_BranchID)
                                 If dtReport.Rows.Count > 0 Then
                                     Dim rpt As New ReportDocument()
                                     Dim rptdoc As AutoInvoiceCrystal = New AutoInvoiceCrystal()
@@ -439,7 +439,7 @@ Partial Public Class PrintCrystalReport
                                     ' The secondary printer is passed with an empty primary name,
                                     ' so the rows fetched are those routed to that secondary
                                     ' printer.
-                                    POSDataAccess.PrintCrystalReportDataAcces.Get_LastInvoiceInformation(nOrderNumber, dtReport, PosNo, "", SubCategoryForInvoice.Rows([sub]).Item("Secondary_Printer").ToString, -1, 0)
+                                    POSDataAccess.PrintCrystalReportDataAcces.Get_LastInvoiceInformation(nOrderNumber, dtReport, PosNo, "", SubCategoryForInvoice.Rows([sub]).Item("Secondary_Printer").ToString, -1, 0, r_CompID, r_BranchID)
                                     If dtReport.Rows.Count > 0 Then
                                         Dim rpt As New ReportDocument()
                                         Dim rptdoc As AutoInvoiceCrystal = New AutoInvoiceCrystal()
@@ -559,7 +559,7 @@ Partial Public Class PrintCrystalReport
             End If
         Else
             ' Both printer filters are empty, so the whole invoice is fetched for one print.
-            POSDataAccess.PrintCrystalReportDataAcces.Get_LastInvoiceInformation(nOrderNumber, dtReport, PosNo, "", "", -1, 0)
+            POSDataAccess.PrintCrystalReportDataAcces.Get_LastInvoiceInformation(nOrderNumber, dtReport, PosNo, "", "", -1, 0, r_CompID, r_BranchID)
             ' If the latest invoice returns no rows, nothing is printed and no error is raised.
             If dtReport.Rows.Count > 0 Then
                 Dim rpt As New ReportDocument()

@@ -48,7 +48,7 @@ Partial Public Class PrintCrystalReport
 
                             ' The category printer is the filter and the secondary filter is
                             ' empty. The secondary branch swaps the two.
-                            PrintCrystalReportDataAcces.Get_LastInvoiceInformation(nInvoiceNo, nOrderedPrintersDt, PosNo, dtAll_SubCategory.Rows(i)("Sub_Cat_Printer").ToString(), "", -1, 0)
+                            PrintCrystalReportDataAcces.Get_LastInvoiceInformation(nInvoiceNo, nOrderedPrintersDt, PosNo, dtAll_SubCategory.Rows(i)("Sub_Cat_Printer").ToString(), "", -1, 0, r_CompID, r_BranchID)
 
                             ' An empty result for this printer skips its ticket without touching
                             ' the counter.
@@ -277,7 +277,7 @@ Partial Public Class PrintCrystalReport
                             ' tickets.
                             If dtAll_SubCategory.Rows(i)("Sub_Cat_Printer").ToString <> dtAll_SubCategory.Rows(i - 1)("Sub_Cat_Printer").ToString Then
 
-                                PrintCrystalReportDataAcces.Get_LastInvoiceInformation(nInvoiceNo, nOrderedPrintersDt, PosNo, dtAll_SubCategory.Rows(i)("Sub_Cat_Printer").ToString(), "", -1, 0)
+                                PrintCrystalReportDataAcces.Get_LastInvoiceInformation(nInvoiceNo, nOrderedPrintersDt, PosNo, dtAll_SubCategory.Rows(i)("Sub_Cat_Printer").ToString(), "", -1, 0, r_CompID, r_BranchID)
 
                                 If nOrderedPrintersDt.Rows.Count > 0 Then
 
@@ -430,7 +430,7 @@ Partial Public Class PrintCrystalReport
 
                             ' The category filter is empty here and the secondary printer is the
                             ' filter.
-                            PrintCrystalReportDataAcces.Get_LastInvoiceInformation(nInvoiceNo, nOrderedPrintersDt, PosNo, "", dtAll_SubCategory.Rows(i)("Secondary_Printer").ToString(), -1, 0)
+                            PrintCrystalReportDataAcces.Get_LastInvoiceInformation(nInvoiceNo, nOrderedPrintersDt, PosNo, "", dtAll_SubCategory.Rows(i)("Secondary_Printer").ToString(), -1, 0, r_CompID, r_BranchID)
 
                             If nOrderedPrintersDt.Rows.Count > 0 Then
 
@@ -594,7 +594,7 @@ Partial Public Class PrintCrystalReport
                             ' The comparison is with the previous row's Secondary_Printer, even
                             ' when that row went through its category printer.
                             If dtAll_SubCategory.Rows(i)("Secondary_Printer").ToString <> dtAll_SubCategory.Rows(i - 1)("Secondary_Printer").ToString Then
-                                PrintCrystalReportDataAcces.Get_LastInvoiceInformation(nInvoiceNo, nOrderedPrintersDt, PosNo, "", dtAll_SubCategory.Rows(i)("Secondary_Printer").ToString(), -1, 0)
+                                PrintCrystalReportDataAcces.Get_LastInvoiceInformation(nInvoiceNo, nOrderedPrintersDt, PosNo, "", dtAll_SubCategory.Rows(i)("Secondary_Printer").ToString(), -1, 0, r_CompID, r_BranchID)
 
                                 If nOrderedPrintersDt.Rows.Count > 0 Then
 
@@ -737,7 +737,7 @@ Partial Public Class PrintCrystalReport
         Else
 
             ' Both printer filters are empty, so the whole invoice is fetched.
-            PrintCrystalReportDataAcces.Get_LastInvoiceInformation(nInvoiceNo, nOrderedPrintersDt, PosNo, "", "", -1, 0)
+            PrintCrystalReportDataAcces.Get_LastInvoiceInformation(nInvoiceNo, nOrderedPrintersDt, PosNo, "", "", -1, 0, r_CompID, r_BranchID)
 
 
             If nOrderedPrintersDt.Rows.Count > 0 Then

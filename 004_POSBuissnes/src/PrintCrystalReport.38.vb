@@ -48,7 +48,7 @@ Partial Public Class PrintCrystalReport
                             Dim nTotalItem As Integer = 0
                             ' The primary printer goes in the fourth argument and the fifth
                             ' stays empty, so each call names exactly one printer.
-                            Get_LastInvoiceInformation(nMaxInvoice, InvoicesReportInformations, PosNo, dtSubCategory.Rows(i)("Sub_Cat_Printer").ToString, "", -1, nTotalItem)
+                            Get_LastInvoiceInformation(nMaxInvoice, InvoicesReportInformations, PosNo, dtSubCategory.Rows(i)("Sub_Cat_Printer").ToString, "", -1, nTotalItem, r_CompID, r_BranchID)
                             ' An empty result skips this printer's ticket without error.
                             ' Rows(0) is read below only after this check.
                             If InvoicesReportInformations.Rows.Count > 0 Then
@@ -210,7 +210,7 @@ Partial Public Class PrintCrystalReport
                             If dtSubCategory.Rows(i)("Sub_Cat_Printer").ToString <> dtSubCategory.Rows(i - 1)("Sub_Cat_Printer").ToString Then
 
                                 Dim nTotalItem As Integer = 0
-                                Get_LastInvoiceInformation(nMaxInvoice, InvoicesReportInformations, PosNo, dtSubCategory.Rows(i)("Sub_Cat_Printer").ToString, "", -1, nTotalItem)
+                                Get_LastInvoiceInformation(nMaxInvoice, InvoicesReportInformations, PosNo, dtSubCategory.Rows(i)("Sub_Cat_Printer").ToString, "", -1, nTotalItem, r_CompID, r_BranchID)
                                 If InvoicesReportInformations.Rows.Count > 0 Then
 
                                     Dim Crp_Invoices As New ReportDocument
@@ -319,7 +319,7 @@ Partial Public Class PrintCrystalReport
                                 ' For secondary printers, the name goes in the fifth argument
                                 ' and the fourth stays empty. This is the reverse of the
                                 ' primary branch.
-                                Get_LastInvoiceInformation(nMaxInvoice, InvoicesReportInformations, PosNo, "", dtSubCategory.Rows(i)("Secondary_Printer").ToString, -1, nTotalItem)
+                                Get_LastInvoiceInformation(nMaxInvoice, InvoicesReportInformations, PosNo, "", dtSubCategory.Rows(i)("Secondary_Printer").ToString, -1, nTotalItem, r_CompID, r_BranchID)
                                 If InvoicesReportInformations.Rows.Count > 0 Then
 
                                     Dim Crp_Invoices As New ReportDocument
@@ -427,7 +427,7 @@ Partial Public Class PrintCrystalReport
                                 ' printer the row above actually used.
                                 If dtSubCategory.Rows(i)("Secondary_Printer").ToString <> dtSubCategory.Rows(i - 1)("Secondary_Printer").ToString Then
                                     Dim nTotalItem As Integer = 0
-                                    Get_LastInvoiceInformation(nMaxInvoice, InvoicesReportInformations, PosNo, "", dtSubCategory.Rows(i)("Secondary_Printer").ToString, -1, nTotalItem)
+                                    Get_LastInvoiceInformation(nMaxInvoice, InvoicesReportInformations, PosNo, "", dtSubCategory.Rows(i)("Secondary_Printer").ToString, -1, nTotalItem, r_CompID, r_BranchID)
                                     If InvoicesReportInformations.Rows.Count > 0 Then
 
                                         Dim Crp_Invoices As New ReportDocument
@@ -540,7 +540,7 @@ Partial Public Class PrintCrystalReport
             Dim nTotalItem As Integer = 0
             ' Both printer arguments are empty here, unlike the split path, which names one
             ' printer per call.
-            Get_LastInvoiceInformation(nMaxInvoice, InvoicesReportInformations, PosNo, "", "", -1, nTotalItem)
+            Get_LastInvoiceInformation(nMaxInvoice, InvoicesReportInformations, PosNo, "", "", -1, nTotalItem, r_CompID, r_BranchID)
 
             If InvoicesReportInformations.Rows.Count > 0 Then
 

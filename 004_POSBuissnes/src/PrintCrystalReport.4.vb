@@ -39,7 +39,7 @@ Partial Public Class PrintCrystalReport
                         If i = 0 Then
                             ' The printer name goes in the category slot with the secondary slot
                             ' empty. The secondary-printer path swaps these two.
-                            Get_LastInvoiceInformation(nOrderNum, tblInoice, PosNo, Sub_Cat_Inf.Rows(i)("Sub_Cat_Printer").ToString, "", -1, 0)
+                            Get_LastInvoiceInformation(nOrderNum, tblInoice, PosNo, Sub_Cat_Inf.Rows(i)("Sub_Cat_Printer").ToString, "", -1, 0, r_CompID, r_BranchID)
                             ' No lines for this printer means no ticket, and the counter is not
                             ' touched. Only the first row's Order_Type_No is read below, so it
                             ' stands for the whole invoice.
@@ -305,7 +305,7 @@ Partial Public Class PrintCrystalReport
                             ' after a different one gets a second ticket. Row order therefore
                             ' decides how many tickets print.
                             If Not Sub_Cat_Inf.Rows(i)("Sub_Cat_Printer").ToString = Sub_Cat_Inf.Rows(i - 1)("Sub_Cat_Printer").ToString Then
-                                Get_LastInvoiceInformation(nOrderNum, tblInoice, PosNo, Sub_Cat_Inf.Rows(i)("Sub_Cat_Printer").ToString, "", -1, 0)
+                                Get_LastInvoiceInformation(nOrderNum, tblInoice, PosNo, Sub_Cat_Inf.Rows(i)("Sub_Cat_Printer").ToString, "", -1, 0, r_CompID, r_BranchID)
                                 If tblInoice.Rows.Count > 0 Then
                                     Dim Report As ReportDocument = New ReportDocument
                                     If PrintOrderWithTDSLanguage = 1 Then
@@ -450,7 +450,7 @@ Partial Public Class PrintCrystalReport
                             ' The first row here also only rewrites the counter and never advances
                             ' it, unlike the category-printer path.
                             If i = 0 Then
-                                Get_LastInvoiceInformation(nOrderNum, tblInoice, PosNo, "", Sub_Cat_Inf.Rows(i)("Secondary_Printer").ToString, -1, 0)
+                                Get_LastInvoiceInformation(nOrderNum, tblInoice, PosNo, "", Sub_Cat_Inf.Rows(i)("Secondary_Printer").ToString, -1, 0, r_CompID, r_BranchID)
                                 If tblInoice.Rows.Count > 0 Then
                                     Dim Report As ReportDocument = New ReportDocument
                                     If PrintOrderWithTDSLanguage = 1 Then
@@ -626,7 +626,7 @@ Partial Public Class PrintCrystalReport
                                 If Not Sub_Cat_Inf.Rows(i)("Secondary_Printer").ToString = Sub_Cat_Inf.Rows(i - 1)("Secondary_Printer").ToString Then
 
 
-                                    Get_LastInvoiceInformation(nOrderNum, tblInoice, PosNo, "", Sub_Cat_Inf.Rows(i)("Secondary_Printer").ToString, -1, 0)
+                                    Get_LastInvoiceInformation(nOrderNum, tblInoice, PosNo, "", Sub_Cat_Inf.Rows(i)("Secondary_Printer").ToString, -1, 0, r_CompID, r_BranchID)
                                     If tblInoice.Rows.Count > 0 Then
                                         Dim Report As ReportDocument = New ReportDocument
                                         If PrintOrderWithTDSLanguage = 1 Then
@@ -776,7 +776,7 @@ Partial Public Class PrintCrystalReport
 
             ' Both printer arguments are empty here, unlike the per-printer calls in the split
             ' path.
-            Get_LastInvoiceInformation(nOrderNum, tblInoice, PosNo, "", "", -1, 0)
+            Get_LastInvoiceInformation(nOrderNum, tblInoice, PosNo, "", "", -1, 0, r_CompID, r_BranchID)
 
             Dim DeliveryCrys As DeliveryCrystalWithOutTDS = New DeliveryCrystalWithOutTDS
             Dim DeliveryCrysArab As DeliveryCrystalWithOutTDSArabic = New DeliveryCrystalWithOutTDSArabic

@@ -31,7 +31,7 @@ Partial Public Class PrintCrystalReport
 
             ' Empty printer filters fetch every line of the invoice. dt is filled in place by the
             ' call.
-            PrintCrystalReportDataAcces.Get_LastInvoiceInformation(InvoiceNumber, dt, PosNo, "", "", -1, 0)
+            PrintCrystalReportDataAcces.Get_LastInvoiceInformation(InvoiceNumber, dt, PosNo, "", "", -1, 0, r_CompID, r_BranchID)
             ' If the invoice has no rows, no report is loaded and nothing prints.
             If dt.Rows.Count > 0 Then
                 Dim crReportDocument As ReportDocument
@@ -183,7 +183,7 @@ Partial Public Class PrintCrystalReport
                         If i = 0 Then
                             ' Only the lines routed to this sub-category printer are fetched, so
                             ' each slip lists just that printer's items.
-                            PrintCrystalReportDataAcces.Get_LastInvoiceInformation(InvoiceNumber, dt, PosNo, SubCategorytable.Rows(i)("Sub_Cat_Printer").ToString, "", -1, 0)
+                            PrintCrystalReportDataAcces.Get_LastInvoiceInformation(InvoiceNumber, dt, PosNo, SubCategorytable.Rows(i)("Sub_Cat_Printer").ToString, "", -1, 0, r_CompID, r_BranchID)
                             If dt.Rows.Count > 0 Then
                                 Dim crReportDocument As ReportDocument
                                 crReportDocument = New ReportDocument
@@ -305,7 +305,7 @@ Partial Public Class PrintCrystalReport
                             If SubCategorytable.Rows(i)("Sub_Cat_Printer").ToString <> SubCategorytable.Rows(i - 1)("Sub_Cat_Printer").ToString Then
                                 ' This fetch is filtered the same way as for the first row, by
                                 ' this row's sub-category printer.
-                                PrintCrystalReportDataAcces.Get_LastInvoiceInformation(InvoiceNumber, dt, PosNo, SubCategorytable.Rows(i)("Sub_Cat_Printer").ToString, "", -1, 0)
+                                PrintCrystalReportDataAcces.Get_LastInvoiceInformation(InvoiceNumber, dt, PosNo, SubCategorytable.Rows(i)("Sub_Cat_Printer").ToString, "", -1, 0, r_CompID, r_BranchID)
                                 If dt.Rows.Count > 0 Then
                                     Dim crReportDocument As ReportDocument
                                     crReportDocument = New ReportDocument
@@ -420,7 +420,7 @@ Partial Public Class PrintCrystalReport
                         If i = 0 Then
                             ' The lines are filtered by secondary printer, with the sub-category
                             ' filter left empty.
-                            PrintCrystalReportDataAcces.Get_LastInvoiceInformation(InvoiceNumber, dt, PosNo, "", SubCategorytable.Rows(i)("Secondary_Printer").ToString, -1, 0)
+                            PrintCrystalReportDataAcces.Get_LastInvoiceInformation(InvoiceNumber, dt, PosNo, "", SubCategorytable.Rows(i)("Secondary_Printer").ToString, -1, 0, r_CompID, r_BranchID)
                             If dt.Rows.Count > 0 Then
                                 Dim crReportDocument As ReportDocument
                                 crReportDocument = New ReportDocument
@@ -538,7 +538,7 @@ Partial Public Class PrintCrystalReport
                             If SubCategorytable.Rows(i)("Secondary_Printer").ToString <> SubCategorytable.Rows(i - 1)("Secondary_Printer").ToString Then
                                 ' This fetch is filtered by the secondary printer only, the same
                                 ' as for the first secondary row.
-                                PrintCrystalReportDataAcces.Get_LastInvoiceInformation(InvoiceNumber, dt, PosNo, "", SubCategorytable.Rows(i)("Secondary_Printer").ToString, -1, 0)
+                                PrintCrystalReportDataAcces.Get_LastInvoiceInformation(InvoiceNumber, dt, PosNo, "", SubCategorytable.Rows(i)("Secondary_Printer").ToString, -1, 0, r_CompID, r_BranchID)
                                 If dt.Rows.Count > 0 Then
                                     Dim crReportDocument As ReportDocument
                                     crReportDocument = New ReportDocument

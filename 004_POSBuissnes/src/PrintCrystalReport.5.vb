@@ -53,7 +53,7 @@ Partial Public Class PrintCrystalReport
                             ' Loads the invoice lines routed to this section printer into dt. An
                             ' empty result skips this group without printing.
                             PrintCrystalReportDataAcces.Get_LastInvoiceInformation(InvoiceNumber, dt, PosNo,
-                                                                                SubCategoryDT.Rows(t)("Sub_Cat_Printer").ToString(), "", -1)
+                                                                                SubCategoryDT.Rows(t)("Sub_Cat_Printer").ToString(), "", -1, 0, r_CompID, r_BranchID)
 
                             If dt.Rows.Count > 0 Then
 
@@ -256,7 +256,7 @@ Partial Public Class PrintCrystalReport
                             If SubCategoryDT.Rows(t)("Sub_Cat_Printer").ToString <> SubCategoryDT.Rows(t - 1)("Sub_Cat_Printer").ToString Then
 
                                 PrintCrystalReportDataAcces.Get_LastInvoiceInformation(InvoiceNumber, dt, PosNo,
-                                                                                    SubCategoryDT.Rows(t)("Sub_Cat_Printer").ToString(), "", -1)
+                                                                                    SubCategoryDT.Rows(t)("Sub_Cat_Printer").ToString(), "", -1, 0, r_CompID, r_BranchID)
 
                                 If dt.Rows.Count > 0 Then
 
@@ -407,7 +407,7 @@ Partial Public Class PrintCrystalReport
                             ' left empty. This is the reverse of the Sub_Cat_Printer branch and
                             ' selects the other filter.
                             PrintCrystalReportDataAcces.Get_LastInvoiceInformation(InvoiceNumber, dt, PosNo,
-                                                                               "", SubCategoryDT.Rows(t)("Secondary_Printer").ToString(), -1)
+                                                                               "", SubCategoryDT.Rows(t)("Secondary_Printer").ToString(), -1, 0, r_CompID, r_BranchID)
 
                             If dt.Rows.Count > 0 Then
 
@@ -558,7 +558,7 @@ Partial Public Class PrintCrystalReport
                             If SubCategoryDT.Rows(t)("Secondary_Printer").ToString <> SubCategoryDT.Rows(t - 1)("Secondary_Printer").ToString Then
 
                                 PrintCrystalReportDataAcces.Get_LastInvoiceInformation(InvoiceNumber, dt, PosNo,
-                                                                                  "", SubCategoryDT.Rows(t)("Secondary_Printer").ToString(), -1)
+                                                                                  "", SubCategoryDT.Rows(t)("Secondary_Printer").ToString(), -1, 0, r_CompID, r_BranchID)
 
                                 If dt.Rows.Count > 0 Then
 
@@ -715,7 +715,7 @@ Partial Public Class PrintCrystalReport
             ' Both printer filters are empty here, so dt receives the lines of the whole invoice
             ' rather than one section's.
             PrintCrystalReportDataAcces.Get_LastInvoiceInformation(InvoiceNumber, dt, PosNo, "",
-                                                                   "", -1)
+                                                                   "", -1, 0, r_CompID, r_BranchID)
 
             If dt.Rows.Count > 0 Then
 

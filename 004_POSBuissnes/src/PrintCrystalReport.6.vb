@@ -25,7 +25,7 @@ Partial Public Class PrintCrystalReport
         ''====================== New Queries ======================='
         'check this invoice number is paid or un paid
         Dim IsReturned As Integer = 0
-        POSDataAccess.PrintCrystalReportDataAcces.Get_LastInvoiceInformation(InvoiceNumber, Dt, PosNo, "", "", -1, IsReturned)
+        POSDataAccess.PrintCrystalReportDataAcces.Get_LastInvoiceInformation(InvoiceNumber, Dt, PosNo, "", "", -1, IsReturned, r_CompID, r_BranchID)
 
         ReportSource = New ReportDocument
 
@@ -236,7 +236,7 @@ Partial Public Class PrintCrystalReport
         '----------------------------------------------
         If OrderType = clsShared.enOrdersType.Takeway.ToString Then
 
-            POSDataAccess.PrintCrystalReportDataAcces.Get_LastInvoiceInformation(OrderNo, dt, PointId, "", "", -1, PrintKitchenLanguage)
+            POSDataAccess.PrintCrystalReportDataAcces.Get_LastInvoiceInformation(OrderNo, dt, PointId, "", "", -1, PrintKitchenLanguage, r_CompID, r_BranchID)
 
 
             KitchenReport.SetDataSource(dt)
