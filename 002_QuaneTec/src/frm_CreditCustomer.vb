@@ -377,7 +377,7 @@ Public Class frm_CreditCustomer
     ''' </summary>
     Private Sub btn_DepositReport_Click(sender As Object, e As EventArgs) Handles btn_DepositReport.Click
         Dim frm As New frmCrystal_ReportsViewer
-        frm.r = PrintCrystalReport.PrintDepositeReport(CombCustomer.SelectedValue, dtpDepositeFrom.Value, dtpDepositeTo.Value, Val(lblTotalDeposite.Text))
+        frm.r = PrintCrystalReport.PrintDepositeReport(CombCustomer.SelectedValue, dtpDepositeFrom.Value.ToShortDateString, dtpDepositeTo.Value.ToShortDateString, Val(lblTotalDeposite.Text))
         frm.ShowDialog()
         frm.Dispose()
     End Sub
