@@ -76,4 +76,25 @@ Partial Public Class frm_Customer
             Next
         Next
     End Sub
+
+    ''' <summary>
+    ''' The region link opens the regions' card for the chosen city (saving a region there closes it),
+    ''' then the city's regions are read anew with the saved one chosen.
+    ''' </summary>
+    Private Sub lbl_Region_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lbl_Region.LinkClicked
+        Dim frm As New Frm_Region(If(Cmd_City.SelectedValue, -1))
+        frm.ShowDialog()
+        FillRegion(Cmd_City.SelectedValue)
+        Cmd_Region.SelectedValue = frm.RegionId
+    End Sub
+
+    ''' <summary>
+    ''' The group link opens the customer groups' card, then the groups are read anew.
+    ''' </summary>
+    Private Sub ll_CustomerGroup_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles ll_CustomerGroup.LinkClicked
+        Dim frm As New frm_CustomerGroup
+        frm.ShowDialog()
+        FillCustomerGroupsCombos(cmbCustGrp)
+        Load_TreeCustomer()
+    End Sub
 End Class
