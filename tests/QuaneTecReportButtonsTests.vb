@@ -11,6 +11,7 @@ Public Class QuaneTecReportButtonsTests
     Public Sub New(db As WizardDatabase)
         Me.db = db
         Directory.SetCurrentDirectory(db.Folder)
+        File.WriteAllText(Path.Combine(db.Folder, "pos.txt"), "1")
         PrintCrystalReport.r_CompID = 1
         PrintCrystalReport.r_BranchID = 1
         If CInt(db.Scalar("SELECT COUNT(*) FROM Products WHERE P_ID = N'8601'")) > 0 Then Return
@@ -29,6 +30,8 @@ Public Class QuaneTecReportButtonsTests
         lines.Rows(0)("Quantity") = 3
         Call New POSDataAccess.InvoiceDataAcces().AddNew_MasterInvoice(8602, Date.Today, Date.Now, 0, 1, 1, 1, 1, 1, 86, Date.Today.Year, 6, 7, 1, 1, -1, "-1", "-1", "-1", -1, -1, 6, "-1",
                                                                   lines, "", "", "", "", "", "", "0", 1, 0, "", 0, 1, 1, -1, False, "0", False)
+        ' Shop sales, not kitchen orders: kept off order screen 1, whose eight places other tests read.
+        db.Scalar("UPDATE MasterInvoice SET ReturnToOrderScreen1 = 0 WHERE Invoice_No IN (8601, 8602)")
     End Sub
 
     ' The report a button shows in the viewer, as its text.
@@ -43,8 +46,9 @@ Public Class QuaneTecReportButtonsTests
     End Function
 
     ' Tax per invoice and the older tax by day list each sale line; the customer's sales list the
-    ' credit invoice alone; the sales by group of all stores sum the item's five at 2; print-all
-    ' prints each listed invoice on A4 and marks it printed.
+    ' credit invoice alone; the related items list the one sold with it; the sales by group of all
+    ' stores sum the item's five at 2; print-all prints each listed invoice on A4 and marks it
+    ' printed.
     <Fact>
     Public Sub SalesTabReportButtonsShowTheSales()
         Dim folder = NewSpool()
@@ -64,6 +68,9 @@ Public Class QuaneTecReportButtonsTests
                               Dim byGroup = Shown(frm.btn_SalesProductbygroup)
                               Assert.Matches("2 \| Juice86 \| Cold86 \| [^|]+\| 4 \|", byGroup)
                               Assert.Matches("3 \| Juice86 \| Cold86 \| [^|]+\| 6 \|", byGroup)
+                              ' The related item sold with the credit invoice.
+                              db.Scalar("INSERT INTO SlaveAltrativProduct (Barcod, Inv_No, Item_Barcode, Products_Desc, Qty, Sell_Price, Sub_Cat_ID, CompID, BranchID) VALUES (N'8601', 8602, N'8601', N'Straw86', 1, 0.5, 86, 1, 1)")
+                              Assert.Contains("Straw86", Shown(frm.btn_RelatedItem))
                               frm.cmdCustomers.SelectedValue = -1
                               frm.btn_Refresh.PerformClick()
                               listed = frm.gvAllMasterInvoice.Rows.Count
@@ -153,24 +160,38 @@ Public Class QuaneTecReportButtonsTests
                                End Sub)
     End Sub
 
-    ' Each category or group link opens the screen of its list; what is added there is in the list
-    ' afterwards.
+    ' Each category, group or region link opens the screen of its list; what is added there is in
+    ' the list afterwards.
     <Fact>
     Public Sub DefinitionLinksReadTheirListsAnew()
-        Dim has = Function(cmb As ComboBox, column As String) cmb.Items.Cast(Of DataRowView)().Any(Function(r) CInt(r(column)) = 87)
+        Dim has = Function(cmb As ComboBox, column As String, id As Integer) cmb.Items.Cast(Of DataRowView)().Any(Function(r) CInt(r(column)) = id)
         Dim click = New LinkLabelLinkClickedEventArgs(Nothing)
         Screens.OnSta(Sub()
+                          db.Scalar("INSERT INTO Tbl_Cities (ID, ArName, EnName, CompID, BranchID) VALUES (87, N'Irbid87', N'Irbid87', 1, 1)")
+                          EditCust = ""
+                          Using customer As New frm_Customer(False, False)
+                              customer.Show()
+                              customer.btn_StripNew.PerformClick()
+                              Application.DoEvents()
+                              customer.Cmd_City.SelectedValue = 87
+                              Added(Of Frm_Region)("INSERT INTO Tbl_Region (ID, CityID, ArName, EnName, DeliveryValue, CompID, BranchID) VALUES (87, 87, N'North87', N'North87', N'1', 1, 1)")
+                              Screens.CallPrivate(customer, "lbl_Region_LinkClicked", customer.lbl_Region, click)
+                              Assert.True(has(customer.Cmd_Region, "ID", 87))
+                              Added(Of frm_CustomerGroup)("INSERT INTO CustomersGroups (Cust_Group_ID, Cust_Group_Name, Cust_Group_Status, Cust_Group_Discount, CompID, BranchID) VALUES (88, N'Staff88', 1, 0, 1, 1)")
+                              Screens.CallPrivate(customer, "ll_CustomerGroup_LinkClicked", customer.ll_CustomerGroup, click)
+                              Assert.True(has(customer.cmbCustGrp, "Cust_Group_ID", 88))
+                          End Using
                           Using price As New Frm_EditPrice
                               price.Show()
                               Added(Of frm_SubCategory)("INSERT INTO SubCategories (Sub_Cat_ID, Sub_Cat_ADesc, Sub_Cat_EDesc, Cat_No, CompID, BranchID) VALUES (87, N'Chips87', N'Chips87', 87, 1, 1)")
                               Screens.CallPrivate(price, "ll_SubCat_LinkClicked", price.ll_SubCat, click)
-                              Assert.True(has(price.cmbSubCatName, "Sub_Cat_ID"))
+                              Assert.True(has(price.cmbSubCatName, "Sub_Cat_ID", 87))
                           End Using
                           Using account As New frm_customeraccount
                               account.Show()
                               Added(Of frm_InvoiceCustomerGroup)("INSERT INTO CustomersGroups (Cust_Group_ID, Cust_Group_Name, Cust_Group_Status, Cust_Group_Discount, CompID, BranchID) VALUES (87, N'VIP87', 1, 0, 1, 1)")
                               Screens.CallPrivate(account, "ll_CustGroup_LinkClicked", account.ll_CustGroup, click)
-                              Assert.True(has(account.cmbCustGrp, "Cust_Group_ID"))
+                              Assert.True(has(account.cmbCustGrp, "Cust_Group_ID", 87))
                           End Using
                           Using card As New frm_Products
                               card.Show()
@@ -178,7 +199,7 @@ Public Class QuaneTecReportButtonsTests
                               Application.DoEvents()
                               Added(Of frm_MainCategory)("INSERT INTO MainCategories (Cat_ID, Cat_ADesc, Cat_EDesc, CompID, BranchID) VALUES (87, N'Snacks87', N'Snacks87', 1, 1)")
                               Screens.CallPrivate(card, "ll_MainCat_LinkClicked", card.ll_MainCat, click)
-                              Assert.True(has(card.cmbMainCatName, "Cat_ID"))
+                              Assert.True(has(card.cmbMainCatName, "Cat_ID", 87))
                           End Using
                       End Sub)
     End Sub
