@@ -9,6 +9,8 @@ Public Class QuaneTecOrderScreenTests
 
     Public Sub New(db As WizardDatabase)
         Me.db = db
+        ' The other tests' open orders are served, so that the screen's first page holds this test's.
+        db.Scalar("UPDATE MasterInvoice SET ReturnToOrderScreen1 = 0")
         Directory.SetCurrentDirectory(db.Folder)
         PrintCrystalReport.r_CompID = 1
         PrintCrystalReport.r_BranchID = 1
