@@ -62,7 +62,7 @@ Partial Public Class frm_Customer
 #End Region
 
     Private Sub frmCustomer_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
-
+        VisibleBtn(Me, Me.MdiParent)
     End Sub
     Public Property CardReader As String = ""
     Private Sub FillCity()
