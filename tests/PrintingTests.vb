@@ -46,6 +46,19 @@ Public Class ReportPrintingTests
         Assert.Contains("GV-0002", slip)
         Assert.DoesNotContain("GV-0001", slip)
     End Sub
+
+    ' The order receipt that the sale prints after its save (PrintTheLastInvoice) lists the saved
+    ' invoice's lines of this company and branch.
+    <Fact>
+    Public Sub OrderReceiptOfTheSavedSaleListsItsLines()
+        fx.Scalar("INSERT INTO SubCategories (Sub_Cat_ID, Sub_Cat_ADesc, Sub_Cat_EDesc, Cat_No, IsVisible, IsCombo, CompID, BranchID) VALUES (96, N'Wraps', N'Wraps', 1, 1, 0, 1, 1)")
+        fx.Scalar("INSERT INTO MasterInvoice (Invoice_No, Sell_Date, Sell_Time, Cashier_No, point_No, Branch_No, Company_No, Customer_No, Order_Type_No, Paid_Value, payment_type_No, CompID, BranchID) VALUES (76, CONVERT(Date, SYSDATETIME()), SYSDATETIME(), 1, 1, 1, 1, 1, 1, 7, 1, 1, 1)")
+        fx.Scalar("INSERT INTO SlaveInv (Inv_No, POSNo, BranchNo, Item_Barcode, Unit_Price, Sell_Price, Qty, Ptoducts_Desc, Sub_Cat_ID, IndexRow, CompID) VALUES (76, 1, 1, N'9601', 1, 3.5, 2, N'Falafel', 96, 1, 1)")
+        Dim spool = NewSpool()
+        fx.InFolder(Sub() PrintCrystalReport.PrintTheLastInvoice(-1, 1, 76))
+        Dim receipt = File.ReadAllText(Directory.GetFiles(spool).Single())
+        Assert.Contains("Falafel", receipt)
+    End Sub
 End Class
 
 <Collection("WorkingFolder")>
