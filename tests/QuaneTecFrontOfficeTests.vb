@@ -158,6 +158,37 @@ Public Class QuaneTecFrontOfficeTests
         Assert.Contains("| 32.5 |", z)
     End Sub
 
+    ' A return of part of a cash sale, through the payment screen's returns button behind the return
+    ' password, takes its value off the close cash's drawer total and is on the day's Z report.
+    <Fact>
+    Public Sub CloseCashTakesOffTheReturns()
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_Tax, P_Price1, P_IsActive, CompID, BranchID) VALUES (N'9482', N'9482', N'Mint tea', N'Mint tea', 1, 4.5, 1, 1, 1)")
+        db.Scalar("UPDATE UserPremissions SET ReturnProduct_Password = N'45' WHERE User_ID = 1")
+        Dim spool = NewSpool(), before As Double, after As Double
+        Screens.OnSta(Sub()
+                          Using frm As New frmFrontOffice
+                              frm.dtCashier = UserData.SelectUserInformations_ByIDAndPassword(1, "1", 1, 1).Tables(0)
+                              frm.Show()
+                              before = CashBox(frm)
+                              frm.tbBarCode.Text = "9482"
+                              frm.AddProductToGVByBarcode(False)
+                              Screens.WhenOpen(Of frmPayment2)(Sub(p)
+                                                                   Screens.WhenOpen(Of frm_Password)(Sub(k) Screens.Press(k, "button4", "button5", "done"))
+                                                                   Screens.Press(p, "btn_ReturnsProduct")
+                                                               End Sub)
+                              frm.btn_Total.PerformClick()
+                              after = CashBox(frm)
+                              Dim day = GetType(frmFrontOffice).Assembly.GetType("QuaneTec.variables")
+                              Screens.CallPrivate(frm, "printZcash", day.GetField("userFdate").GetValue(Nothing), day.GetField("userTdate").GetValue(Nothing),
+                                                  day.GetField("userFtime").GetValue(Nothing), day.GetField("userTtime").GetValue(Nothing), 1, 1)
+                          End Using
+                      End Sub)
+        db.Scalar("UPDATE UserPremissions SET ReturnProduct_Password = N'' WHERE User_ID = 1")
+        Assert.Equal(before - 4.5, after, 2)
+        Dim z = File.ReadAllText(Directory.GetFiles(spool, "*SelesZByDayAr2*").Single())
+        Assert.Matches("lblTotalReturnValue = [1-9]", z)
+    End Sub
+
     ' A customer numbered as the customer card numbers a new one buys on credit: the invoice is
     ' booked to that customer, not to the cash customer (the save books customer 2 as 1), and
     ' the close cash's drawer total does not count it.

@@ -409,7 +409,10 @@ Partial Public Class frmFrontOffice
 
     Private Function GetCashBox() As Double
         ReceiptCash = New frmReceiptCash
-        Return ReceiptCash.GetCashBox()
+        GetCashBox = ReceiptCash.GetCashBox()
+        ' The close saves the cash sales and returns that this count read.
+        CashInvoice = ReceiptCash.CashInvoice
+        RetSal = ReceiptCash.RetSal
     End Function
 
     Private Sub printZcash(ByVal userFdate, ByVal userTdate, ByVal userFtime, ByVal userTtime, ByVal Capten_No, ByVal Pno)

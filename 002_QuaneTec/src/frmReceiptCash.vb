@@ -15,9 +15,9 @@ Public Class frmReceiptCash
     Dim TotalReturnsValueWithTax As Double = 0.0
     Dim lblExpenses As Double = 0.0
     Dim lblCashTotal As Double = 0.0
-    Dim CashInvoice As String = "0.000"
+    Friend CashInvoice As String = "0.000"
     Dim txtTotalCost As String = "0.000"
-    Dim RetSal As Double = 0.0
+    Friend RetSal As Double = 0.0
     Dim lblReceipts As String = "0.000"
     Dim lblGiftTotalValue As String = "0.000"
     Dim lblPointValue As String = "0.000"

@@ -267,7 +267,7 @@ Public Class SalesReportMaker
     ''' default to -1, and InvNo defaults to 0.
     ''' </summary>
     Public Shared Sub dtAllCostAndTotalValueOfReturnProduct(StartDate As Object, EndDate As Object, StarTime As Object, EndTime As Object, ByRef TotalRetuensProfit As Object, ByRef TotalReturnsValue As Object, ByRef TotalReturnsValueWithTax As Object, ByRef TotalReturnCost As Object, CashierID As Object, WithTax As Object, SalePriceType As Object, Optional ByVal StoreNo As Object = -1, Optional ByVal CmbBranchNo As Object = -1, Optional ByVal CmbCustomer As Object = -1, Optional ByVal PointNo As Object = -1, Optional ByVal GroupItem As Object = -1, Optional ByVal ProductID As Object = -1, Optional ByVal PaymentID As Object = -1, Optional ByVal InvNo As Object = 0)
-        SalesReportMakerDataAcces.dtAllCostAndTotalValueOfReturnProduct(StartDate, EndDate, StarTime, EndTime, TotalRetuensProfit, TotalReturnsValue, TotalReturnsValueWithTax, TotalReturnCost, CashierID, WithTax, SalePriceType, StoreNo, CmbBranchNo, CmbCustomer, PointNo, GroupItem, ProductID, PaymentID, InvNo)
+        SalesReportMakerDataAcces.dtAllCostAndTotalValueOfReturnProduct(StartDate, EndDate, StarTime, EndTime, TotalRetuensProfit, TotalReturnsValue, TotalReturnsValueWithTax, TotalReturnCost, CashierID, WithTax, SalePriceType, StoreNo, CmbBranchNo, CmbCustomer, PointNo, GroupItem, ProductID, PaymentID, InvNo, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Sub
     ''' <summary>
     ''' The totals come back through the four ByRef arguments, as in
