@@ -189,6 +189,46 @@ Public Class QuaneTecFrontOfficeTests
         Assert.Matches("lblTotalReturnValue = [1-9]", z)
     End Sub
 
+    ' The settings' return button loads a sale behind the return password; a line ticked in the
+    ' return column is returned with a reference to that sale.
+    <Fact>
+    Public Sub ReturnOfALinePickedFromTheSale()
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_Tax, P_Price1, P_IsActive, CompID, BranchID) VALUES (N'9483', N'9483', N'Ayran', N'Ayran', 1, 3, 1, 1, 1)")
+        db.Scalar("UPDATE UserPremissions SET ReturnProduct_Password = N'45' WHERE User_ID = 1")
+        GetType(frmFrontOffice).Assembly.GetType("QuaneTec.variables").GetField("User_ID").SetValue(Nothing, 1)
+        Screens.OnSta(Sub()
+                          Using frm As New frmFrontOffice
+                              frm.dtCashier = UserData.SelectUserInformations_ByIDAndPassword(1, "1", 1, 1).Tables(0)
+                              frm.Show()
+                              frm.tbBarCode.Text = "9483"
+                              frm.AddProductToGVByBarcode(False)
+                              Screens.WhenOpen(Of frmPayment2)(Sub(p) Screens.Press(p, "BtnCash", "btnDone"))
+                              frm.btn_Total.PerformClick()
+                              Dim sale = CInt(db.Scalar("SELECT MAX(Inv_No) FROM SlaveInv WHERE Item_Barcode = N'9483'"))
+                              Screens.WhenOpen(Of frm_Settings)(Sub(s)
+                                                                    Screens.WhenOpen(Of frm_Password)(Sub(k)
+                                                                                                          Screens.WhenOpen(Of frm_AllInvoiceOfTheSevenDays)(Sub(a) PickSale(a, sale))
+                                                                                                          Screens.Press(k, "button4", "button5", "done")
+                                                                                                      End Sub)
+                                                                    Screens.Press(s, "btn_RetInv")
+                                                                End Sub)
+                              Screens.CallPrivate(frm, "btnSettings_Click", frm.btn_Settings, EventArgs.Empty)
+                              Screens.CallPrivate(frm, "nformationOFOrdersGV_CellMouseClick", frm.nformationOFOrdersGV, New DataGridViewCellMouseEventArgs(25, 0, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
+                              frm.btn_Total.PerformClick()
+                          End Using
+                      End Sub)
+        db.Scalar("UPDATE UserPremissions SET ReturnProduct_Password = N'' WHERE User_ID = 1")
+        Assert.Equal(1.0, CDbl(db.Scalar("SELECT SUM(Qty) FROM SlaveReturnsProduct WHERE Item_Barcode = N'9483'")))
+    End Sub
+
+    ' The sale's row of the return's invoice list, clicked and taken.
+    Private Shared Sub PickSale(ByVal list As frm_AllInvoiceOfTheSevenDays, ByVal sale As Integer)
+        Dim row = list.gvAllMasterInvoice.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(CType(r.DataBoundItem, DataRowView)("Invoice_No")) = sale)
+        list.gvAllMasterInvoice.CurrentCell = row.Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+        Screens.CallPrivate(list, "gvAllMasterInvoice_CellClick", list.gvAllMasterInvoice, New DataGridViewCellEventArgs(0, row.Index))
+        Screens.Press(list, "btn_SelectedRetInvoice")
+    End Sub
+
     ' A customer numbered as the customer card numbers a new one buys on credit: the invoice is
     ' booked to that customer, not to the cash customer (the save books customer 2 as 1), and
     ' the close cash's drawer total does not count it.

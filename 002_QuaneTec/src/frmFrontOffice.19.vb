@@ -243,6 +243,10 @@ Partial Public Class frmFrontOffice
                                 ' picked one by one unless it is ticked.
                                 CB_SelectAll.Visible = True
                                 CB_SelectAll.Checked = False
+                                ' The lines to return are ticked in the return column (a click toggles it), which the
+                                ' reset after the return hides again.
+                                nformationOFOrdersGV.Columns("Column3").Visible = False
+                                nformationOFOrdersGV.Columns("IsReplP1P2").Visible = True
                             End If
                             lbl_LastInvoiceValue.Visible = False
                             ' The cashier picker is shown only when returns are not restricted to

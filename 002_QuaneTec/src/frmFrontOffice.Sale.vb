@@ -313,6 +313,8 @@ Partial Public Class frmFrontOffice
             Dim discount As Double = Val(src("Discount_Per").ToString)
             drow("ItemName") = src("Ptoducts_Desc")
             drow("Barcode") = src("Item_Barcode")
+            ' A line's click looks its item up by this, as a line copied in the grid keeps its barcode.
+            drow("P_ID") = src("Item_Barcode")
             drow("Unit_No") = src("Unit_Price")
             drow("Quantity") = qty
             drow("SalePrice") = price
@@ -325,6 +327,10 @@ Partial Public Class frmFrontOffice
             drow("TaxV") = price * (1 - discount) * tax * qty
             drow("UnitPriceWithTDS") = price * (1 - discount) * (1 + service) * (1 + tax)
             drow("TotalPrice") = drow("UnitPriceWithTDS") * qty
+            ' No offer and no line picked yet: the return's repricing and its line picking read these.
+            drow("OfferQty") = 0
+            drow("OfferPrice") = 0
+            drow("IsReplP1P2") = False
             dtsAllTable.Tables(0).Rows.Add(drow)
         Next
     End Sub
