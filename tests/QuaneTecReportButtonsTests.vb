@@ -30,8 +30,6 @@ Public Class QuaneTecReportButtonsTests
         lines.Rows(0)("Quantity") = 3
         Call New POSDataAccess.InvoiceDataAcces().AddNew_MasterInvoice(8602, Date.Today, Date.Now, 0, 1, 1, 1, 1, 1, 86, Date.Today.Year, 6, 7, 1, 1, -1, "-1", "-1", "-1", -1, -1, 6, "-1",
                                                                   lines, "", "", "", "", "", "", "0", 1, 0, "", 0, 1, 1, -1, False, "0", False)
-        ' Shop sales, not kitchen orders: kept off order screen 1, whose eight places other tests read.
-        db.Scalar("UPDATE MasterInvoice SET ReturnToOrderScreen1 = 0 WHERE Invoice_No IN (8601, 8602)")
     End Sub
 
     ' The report a button shows in the viewer, as its text.
