@@ -88,7 +88,12 @@ public static class Fn
                 case "float": case "real": return Convert.ToDouble(ToNumber(v, t));
                 case "date": return DateText(ToDate(v, style).Date);
                 case "datetime": case "smalldatetime": case "datetime2": case "datetimeoffset": return DateText(ToDate(v, style));
-                case "time": return TimeText(v is string ts && TimeRx.IsMatch(ts) ? TimeSpan.Parse(ts, Inv) : ToTime(ToDate(v, style)));
+                case "time":
+                    {
+                        var tv = v is string ts && TimeRx.IsMatch(ts) ? TimeSpan.Parse(ts, Inv) : ToTime(ToDate(v, style));
+                        long unit = m.Groups[2].Success ? (long)Math.Pow(10, 7 - Math.Min(n, 7)) : 1; // time(n) rounds to n decimals of a second
+                        return TimeText(new TimeSpan((tv.Ticks + unit / 2) / unit * unit));
+                    }
                 case "char": case "varchar": case "nchar": case "nvarchar": case "text": case "ntext": case "sysname":
                     {
                         string s = v is string vs && IsDateLike(vs) && (style >= 0 || DateRx.IsMatch(vs)) ? FormatDate(vs, style) : ToStr(v);
@@ -104,7 +109,7 @@ public static class Fn
     }
     static string FormatDate(string s, int style)
     {
-        if (TimeRx.IsMatch(s)) { var ts = new DateTime(TimeSpan.Parse(s, Inv).Ticks); return style is 8 or 108 or 24 ? ts.ToString("HH:mm:ss", Inv) : style is 14 or 114 ? ts.ToString("HH:mm:ss:fff", Inv) : s; }
+        if (TimeRx.IsMatch(s)) { var ts = new DateTime(TimeSpan.Parse(s, Inv).Ticks); return style is 8 or 108 or 24 ? ts.ToString("HH:mm:ss", Inv) : style is 14 or 114 ? ts.ToString("HH:mm:ss:fff", Inv) : style is 0 or 100 ? ts.ToString("h:mmtt", Inv) : s; }
         var d = ToDate(s);
         string F(string f) => d.ToString(f, Inv);
         string Mon() => F("MMM") + " " + d.Day.ToString().PadLeft(2) + " " + F("yyyy") + " ";

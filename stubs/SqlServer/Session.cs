@@ -547,8 +547,13 @@ public class Session
         NamedTableReference n => new[] { n }, JoinTableReference j => Named(j.FirstTableReference).Concat(Named(j.SecondTableReference)),
         JoinParenthesisTableReference p => Named(p.Join), _ => Array.Empty<NamedTableReference>()
     };
-    NamedTableReference InFrom(FromClause from, string name) => from?.TableReferences.SelectMany(Named).FirstOrDefault(n =>
-        (n.Alias?.Value ?? n.SchemaObject.BaseIdentifier.Value).Equals(name, StringComparison.OrdinalIgnoreCase));
+    // The FROM's table that the DML target names: by its alias or unaliased name, else the one reference to that table, as SQL Server binds it.
+    NamedTableReference InFrom(FromClause from, string name)
+    {
+        var refs = from?.TableReferences.SelectMany(Named).ToList() ?? new();
+        return refs.FirstOrDefault(n => (n.Alias?.Value ?? n.SchemaObject.BaseIdentifier.Value).Equals(name, StringComparison.OrdinalIgnoreCase))
+            ?? (refs.Where(n => n.SchemaObject.BaseIdentifier.Value.Equals(name, StringComparison.OrdinalIgnoreCase)).ToList() is { Count: 1 } one ? one[0] : null);
+    }
     string Update(UpdateSpecification u, Tr tr)
     {
         var tname = ((NamedTableReference)u.Target).SchemaObject.BaseIdentifier.Value;
