@@ -207,6 +207,7 @@ Partial Public Class frm_salesreportmaker
                     End If
                     Dim crys As New frmCrystal_ReportsViewer
                     crys.r = PrintCrystalReport.printSalesByDay(dtpStartDate.Value.ToShortDateString, dtpEndDate.Value.ToShortDateString, mtbStartTime.Text.Trim, mtbEndTime.Text.Trim)
+                    AllowToClick = Not AllowToClick
                     crys.ShowDialog()
                     crys.Dispose()
                     AllowToClick = Not AllowToClick
@@ -315,8 +316,8 @@ Partial Public Class frm_salesreportmaker
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         If gvAllMasterInvoice.Rows.Count > 0 Then
-            ' Uses SlaveInv_No and PosNo as last stored, for example by the batch loop, not the
-            ' grid's current row.
+            SlaveInv_No = dtAllMasterInvoice.Rows(gvAllMasterInvoice.CurrentRow.Index)("Invoice_No")
+            PosNo = dtAllMasterInvoice.Rows(gvAllMasterInvoice.CurrentRow.Index)("point_No")
             PrintCrystalReport.PrintDetailsOfInvoiceByInvoiceID_FromRestMain(SlaveInv_No, PosNo, CompanyIncludeTax)
 
             'Update print Invoice
