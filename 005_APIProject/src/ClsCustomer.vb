@@ -27,13 +27,20 @@ Public Class ClsCustomer
     End Function
 
     ''' <summary>
-    ''' Adds a customer through the endpoint; returns the API's answer as a JObject.
+    ''' Adds a customer through the endpoint; returns the API's answer as a JObject, its refusal
+    ''' (an error status, such as 400 for a customer without a name) too.
     ''' </summary>
     Public Function POSTCustomer(endpoint As String, apiKey As String, firstName As String, lastName As String, email As String, phone As String, password As String) As Object
         Dim body As New JObject From {{"api_key", apiKey}, {"first_name", firstName}, {"last_name", lastName}, {"email", email}, {"phone_no", phone}, {"password", password}}
         Using client As New WebClient With {.Encoding = Encoding.UTF8}
             client.Headers(HttpRequestHeader.ContentType) = "application/json"
-            Return JObject.Parse(client.UploadString(Resolve(endpoint), body.ToString(Formatting.None)))
+            Try
+                Return JObject.Parse(client.UploadString(Resolve(endpoint), body.ToString(Formatting.None)))
+            Catch ex As WebException When ex.Response IsNot Nothing
+                Using reader As New IO.StreamReader(ex.Response.GetResponseStream())
+                    Return JObject.Parse(reader.ReadToEnd())
+                End Using
+            End Try
         End Using
     End Function
 
