@@ -1553,6 +1553,23 @@ GO
 -- the accounting screen (AccountSetting) sets them.
 INSERT INTO SettingAccount (BranchNo) VALUES (1);
 GO
+-- The accounts and voucher types that the accounting screen lists (AccountDataAccess.GetAllSettingAccount):
+-- one of each type that it asks for. Voucher type 4 stays free: the cheque payment posting uses it
+-- (ValroNex Transaction.TransVoucher, which posts a cash payment as type 3).
+INSERT INTO Acc_AccountDetail (AccountDetailID, AccountDetailNameAr, AccountDetailNameEn, CompanyID, BranchID) VALUES
+    (N'1101', N'الصندوق', N'Cash', 1, 1), (N'1102', N'البطاقات', N'Cards', 1, 1), (N'1201', N'العملاء', N'Customers', 1, 1),
+    (N'2101', N'الموردون', N'Suppliers', 1, 1), (N'2201', N'الضريبة', N'Tax', 1, 1), (N'4101', N'المبيعات', N'Sales', 1, 1),
+    (N'4102', N'مرتجع المبيعات', N'Sales returns', 1, 1), (N'4103', N'الخصم', N'Discount', 1, 1), (N'4104', N'الخدمات', N'Services', 1, 1),
+    (N'5101', N'المشتريات', N'Purchases', 1, 1), (N'5102', N'مرتجع المشتريات', N'Purchase returns', 1, 1);
+INSERT INTO Acc_Gen_SettingAccount (ID, accountNo, TypeAccount, CompanyID, BranchID) VALUES
+    (1, N'1101', 3, 1, 1), (2, N'4101', 2, 1, 1), (3, N'5101', 17, 1, 1), (4, N'2201', 6, 1, 1), (5, N'4102', 7, 1, 1), (6, N'1201', 8, 1, 1),
+    (7, N'2101', 9, 1, 1), (8, N'5102', 10, 1, 1), (9, N'4103', 14, 1, 1), (10, N'4104', 15, 1, 1), (11, N'1102', 16, 1, 1);
+INSERT INTO Acc_VoutcherType (VoutcherTypeID, VoutcherTypeNameAr, VoutcherTypeNameEn, CompanyID, BranchID) VALUES
+    (2, N'سند قبض', N'Receipt voucher', 1, 1), (3, N'سند صرف', N'Payment voucher', 1, 1), (5, N'فاتورة مبيعات', N'Sales invoice', 1, 1),
+    (6, N'مردود مشتريات', N'Purchase return', 1, 1), (7, N'فاتورة مشتريات', N'Purchase invoice', 1, 1), (8, N'مردود مبيعات', N'Sales return', 1, 1);
+INSERT INTO Acc_Gen_SettingVoucher (ID, VoucherNo, TypeVoucher, CompanyID, BranchID) VALUES
+    (1, N'2', 2, 1, 1), (2, N'3', 3, 1, 1), (3, N'8', 4, 1, 1), (4, N'5', 5, 1, 1), (5, N'6', 6, 1, 1), (6, N'7', 7, 1, 1);
+GO
 CREATE TABLE [dbo].[SettingsProgram] (
     [PointNumber] int NULL DEFAULT 0,
     [ID] int NULL DEFAULT 0,
