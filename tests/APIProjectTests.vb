@@ -21,6 +21,13 @@ Public Class APIProjectTests
         Assert.Empty(cls.GetCustomer("other-" & key, "-1").Rows)
     End Sub
 
+    ' A customer without a name is refused, and the refusal is the answer.
+    <Fact>
+    Public Sub CustomerWithoutANameGetsTheApisRefusal()
+        Dim answer = New ClsCustomer().POSTCustomer(AddEndpoint, "key-" & Guid.NewGuid().ToString("N"), "", "Haddad", "", "", "")
+        Assert.Equal("400", answer("status").ToString())
+    End Sub
+
     <Fact>
     Public Sub PostingRowsToTheServerAnswersSuccess()
         Dim dt As New DataTable

@@ -33,7 +33,7 @@ Public Class QuaneTecReportButtonsTests
     End Sub
 
     ' The report a button shows in the viewer, as its text.
-    Private Shared Function Shown(ByVal button As Button) As String
+    Friend Shared Function Shown(ByVal button As Button) As String
         Dim text As String = Nothing
         Screens.WhenOpen(Of frmCrystal_ReportsViewer)(Sub(v)
                                                           text = v.r.Render()

@@ -1,0 +1,104 @@
+Imports System.IO
+Imports POSBuissnes
+Imports QuaneTec
+
+' The sales report maker's buttons on three sales of an item of their own (1, 2 and 3 at 2.000),
+' the main window's reminders and the accounting settings of a new database.
+<Collection("WizardDatabase")>
+Public Class QuaneTecReportsAccountsTests
+    Private ReadOnly db As WizardDatabase
+
+    Public Sub New(db As WizardDatabase)
+        Me.db = db
+        Directory.SetCurrentDirectory(db.Folder)
+        File.WriteAllText(Path.Combine(db.Folder, "pos.txt"), "1")
+        PrintCrystalReport.r_CompID = 1
+        PrintCrystalReport.r_BranchID = 1
+        If CInt(db.Scalar("SELECT COUNT(*) FROM Products WHERE P_ID = N'3001'")) > 0 Then Return
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_SubCat_No, P_Cat_No, P_Unit_No, P_Tax, P_Price1, P_Cost, P_Current_Qnty, CompID, BranchID) VALUES (N'3001', N'3001', N'Tea30', N'Tea30', 1, 1, 1, 1, 2, 1, 50, 1, 1)")
+        Dim lines As New DataTable
+        For Each c In {"IndexRow", "IsReplP1P2", "SalePrice", "P2", "Tax", "Barcode", "ItemName", "G_ID", "Unit_No", "Quantity", "Services", "P_Cost", "Discount", "OfferQty", "OfferPrice", "P_ID"}
+            lines.Columns.Add(c)
+        Next
+        lines.Rows.Add(1, False, 2, 2, 0, "3001", "Tea30", 1, 1, 1, 0, 1, 0, 0, 0, "3001")
+        For qty = 1 To 3
+            lines.Rows(0)("Quantity") = qty
+            Call New POSDataAccess.InvoiceDataAcces().AddNew_MasterInvoice(3000 + qty, Date.Today, Date.Now, 0, 1, 1, 1, 1, 1, 1, Date.Today.Year, 2 * qty, 1, 1, 1, -1, "-1", "-1", "-1", -1, -1, 2 * qty, "-1",
+                                                                      lines, "", "", "", "", "", "", "0", 1, 0, "", 0, 1, 1, -1, False, "0", False)
+        Next
+    End Sub
+
+    ' After SalesByDay's preview, a report button that waits for no other report still shows its.
+    <Fact>
+    Public Sub ReportButtonsShowTheirReportsAfterTheSalesByDayPreview()
+        Screens.OnSta(Sub()
+                          Using frm As New frm_salesreportmaker
+                              frm.Show()
+                              Screens.WhenOpen(Of frm_PrinterSettings)(Sub(p) Screens.Press(p, "btnPrivew"))
+                              Assert.Contains("Report: ", QuaneTecReportButtonsTests.Shown(frm.btn_SalesByDay))
+                              Assert.Contains("Report: ", QuaneTecReportButtonsTests.Shown(frm.btn_DailyReportTotalSalesByUsers))
+                          End Using
+                      End Sub)
+    End Sub
+
+    ' On a new window, the invoice receipt button prints the invoice of the grid's current row.
+    <Fact>
+    Public Sub InvoiceReceiptButtonPrintsTheChosenInvoice()
+        Dim folder = NewSpool()
+        Screens.OnSta(Sub()
+                          Using frm As New frm_salesreportmaker
+                              frm.Show()
+                              Dim row = frm.gvAllMasterInvoice.Rows.Cast(Of DataGridViewRow)().First(Function(r) CInt(r.Cells("Col_SellInvNo").Value) = 3002)
+                              frm.gvAllMasterInvoice.CurrentCell = row.Cells("Col_SellInvNo")
+                              frm.Button2.PerformClick()
+                          End Using
+                      End Sub)
+        Dim printed = File.ReadAllText(Directory.GetFiles(folder).Single())
+        Assert.Contains("(1 rows)", printed)
+        Assert.Matches("\n  3002 \|.*\| Tea30 \|", printed)
+    End Sub
+
+    ' The maintenance button gives each invoice the total of its own lines.
+    <Fact>
+    Public Sub PaidValuesAreRecalculatedPerInvoice()
+        db.Scalar("UPDATE MasterInvoice SET Paid_Value = 0 WHERE Invoice_No IN (3001, 3002, 3003)")
+        Screens.OnSta(Sub()
+                          Using frm As New frm_salesreportmaker
+                              frm.Show()
+                              Screens.WhenOpen(Of frm_Msg)(Sub(m) m.Close())
+                              Screens.CallPrivate(frm, "btn_UpdateMasterIvoice_Click", frm, EventArgs.Empty)
+                          End Using
+                      End Sub)
+        For qty = 1 To 3
+            Assert.Equal(2.0 * qty, CDbl(db.Scalar("SELECT Paid_Value FROM MasterInvoice WHERE Invoice_No = " & 3000 + qty)), 3)
+        Next
+    End Sub
+
+    ' Today's reminders, as the main window lists them, show their times as h:mmAM (time(0) rounds
+    ' 00:01:59.7 up to the next minute).
+    <Fact>
+    Public Sub RemindersShowTheirTimesInTwelveHourStyle()
+        Allert.Allert_Insert(3001, False, "حليب", "Milk30", Date.Today, Date.Today, Date.Today, Date.Today.AddMinutes(23 * 60 + 59))
+        Allert.Allert_Insert(3002, False, "صندوق", "Cash30", Date.Today, Date.Today, Date.Today.AddMilliseconds(119700), Date.Today.AddMinutes(23 * 60 + 59))
+        Dim shown = Allert.SelectAllertToMain(1).Select("Name IN ('Milk30', 'Cash30')", "Name")
+        Assert.Equal({"12:02AM", "11:59PM", "12:00AM", "11:59PM"}, {shown(0)("StartTime"), shown(0)("EndTime"), shown(1)("StartTime"), shown(1)("EndTime")})
+    End Sub
+
+    ' A new database's accounting settings list its accounts; the cash account saved there is the
+    ' one that a supplier's cash payment is posted against.
+    <Fact>
+    Public Sub SupplierPaymentIsPostedToTheChosenCashAccount()
+        Screens.OnSta(Sub()
+                          Using frm As New AccountSetting
+                              frm.Show()
+                              Assert.Equal("الصندوق", CType(frm.cmb_Cash.DataSource, DataTable).Rows.Cast(Of DataRow)().Single()("accountNo"))
+                              frm.cmb_Cash.SelectedValue = "1101"
+                              Screens.WhenOpen(Of frm_Msg)(Sub(m) m.Close())
+                              frm.btnSaveAccInteg.PerformClick()
+                          End Using
+                      End Sub)
+        Dim trans As New ValroNex.Transaction(POSDataAccess.SharedModule.ConStr(False), Nothing)
+        trans.TransVoucher(3001, Date.Today, 12.5, 1, 1, "210103001", "", "Flour ", "", 1, 1)
+        Assert.Equal(12.5, CDbl(db.Scalar("SELECT Credit FROM Acc_Tran_day WHERE Vo_no = 3001 AND VoutcherTypeNo = 3 AND AccountDetailNO = '1101'")), 3)
+    End Sub
+End Class
