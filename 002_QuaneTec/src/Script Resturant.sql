@@ -1071,7 +1071,7 @@ CREATE TABLE [dbo].[MultiStoreQuantity] (
     [lastcost] float NULL DEFAULT 0,
     [LowerCost] float NULL DEFAULT 0,
     [P_Cost] float NULL DEFAULT 0,
-    [P_Current_Qnty] int NULL DEFAULT 0,
+    [P_Current_Qnty] float NULL DEFAULT 0,
     [ProductNo] nvarchar(255) NULL,
     [StoreNo] int NULL DEFAULT 0
 );
@@ -1302,7 +1302,7 @@ CREATE TABLE [dbo].[Products] (
     [P_Price3] float NULL DEFAULT 0,
     [P_Services] float NULL DEFAULT 0,
     [P_Discount] float NULL DEFAULT 0,
-    [P_Current_Qnty] int NULL DEFAULT 0,
+    [P_Current_Qnty] float NULL DEFAULT 0,
     [P_Min_Qnty] int NULL DEFAULT 0,
     [P_Max_Qnty] int NULL DEFAULT 0,
     [P_Notes] nvarchar(255) NULL,
@@ -2731,8 +2731,18 @@ INSERT INTO Company_Informations (Comp_ID, Comp_AName, Comp_EName, Tax_Number, C
 -- shows its code beside the totals. Setting 240 is the font size of the sales screen's customer list.
 UPDATE SettingsProgram SET Status = N'1' WHERE ID = 195;
 UPDATE SettingsProgram SET Status = N'12' WHERE ID = 240;
--- Settings 259 and 260 are the font sizes of the sales screen's item buttons and their price labels.
-UPDATE SettingsProgram SET Status = N'10' WHERE ID IN (259, 260);
+-- Settings 258 to 260 are the colours tab's scroll bars (HScrollBar1 to 3, saved as 258 to 260 and
+-- read back as arrSetting(257) to (259)): the item buttons' image size (50 to 110), and the font
+-- sizes of the sales screen's item buttons and their price labels (6 to 30), at the bars' own values.
+UPDATE SettingsProgram SET Status = N'50' WHERE ID = 258;
+UPDATE SettingsProgram SET Status = N'10' WHERE ID = 259;
+UPDATE SettingsProgram SET Status = N'20' WHERE ID = 260;
+-- Setting 242 (arrSetting(241)) is BlackStart, the wait tab's start number of its orders (1000 or
+-- more); the login deletes held orders and tables from it up when it finds no internet.
+UPDATE SettingsProgram SET Status = N'1000' WHERE ID = 242;
+-- Setting 57 (arrSetting(56)) is the cash printer, one of the installed printers that the General
+-- tab lists: POS, the till's printer queue.
+UPDATE SettingsProgram SET Status = N'POS' WHERE ID = 57;
 -- Settings 58 to 82 and 94 are the sales screen's colours (ARGB as text, read by fillFromColors):
 -- white panels and rows, black text, navy selected rows with white text.
 UPDATE SettingsProgram SET Status = N'-1' WHERE ID BETWEEN 58 AND 82;
