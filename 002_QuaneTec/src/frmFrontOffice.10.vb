@@ -385,10 +385,6 @@ Partial Public Class frmFrontOffice
                 CalculationPaidValueIn_ObjectInvoice()
                 PrintCrystalReport.SetTheParameterForInternalCrystalReportsWithTime("", "", "", nR_ID)
 
-                If IsSaveDeleviry Then
-                    SaveDeleviry(Delevry)
-                End If
-
                 If EditInvoiceNo Then
                     If oInvoice.Update_SalveInv(EditInvoiceNo, dtsAllTable.Tables(0), StoreNo, ParDeliveryValue, oInvoice.iGift_Card_No, oInvoice.iPaid_Value, PointNumber,
                    CardType, CustomerCardNo, CustomerPointCount, CustomerPointPayed, ReturnPointValue, WaterID, sCustomerCarNumber,
@@ -438,6 +434,10 @@ Partial Public Class frmFrontOffice
                 If oInvoice.AddNew_SalveInv(dtsAllTable.Tables(0), StoreNo, ParDeliveryValue, oInvoice.iGift_Card_No, oInvoice.iPaid_Value, PointNumber, CardType, CustomerCardNo, CustomerPointCount, CustomerPointPayed, ReturnPointValue, WaterID, sCustomerCarNumber,
                     Val(tbCurrentOdometer.Text), CompID, TableNRIDBlack, InvTransTaxType, LinkTransTax, UserNmTransTax, PasswordTransTax, Bypass, dSubTotalMoney.ToString(FormatDecimals), AutoPointCust, Delevry,
                              oInvoice.ipayment_type_No, hVisitorNo, oInvoice.iBranch_No, bIsResult, Delevry, cmdCustumerName.SelectedValue, netTotal, Driverdate, DriverTime, txt_Addresess.Text, Txt_PhoneNo.Text, cmdCustumerName.Text, _IdTransaction, CompTaxID, ClientID, SecretKey) = 1 Then
+
+                    If IsSaveDeleviry Then
+                        SaveDeleviry(Delevry)
+                    End If
 
                     If arrSetting(245) = 1 Then
                         TransferInvoicesToTax(oInvoice.iInv_No)

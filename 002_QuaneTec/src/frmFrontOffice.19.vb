@@ -531,8 +531,8 @@ Partial Public Class frmFrontOffice
                     Case 8
                         Dim frmDispatch As New Frm_Dispatch
                         ' Dispatch is opened modeless, so the register stays usable while it is
-                        ' open.
-                        frmDispatch.Show()
+                        ' open, and owned by it, so that it shows over it.
+                        frmDispatch.Show(Me)
                     Case 9
                         Dim PrChecker As New Frm_PriceChecker
                         PrChecker.ShowDialog()

@@ -184,15 +184,12 @@ Partial Public Class frmFrontOffice
     End Sub
 
     ''' <summary>
-    ''' Puts the sale on the driver's dispatch list.
+    ''' Puts the driver chosen in the payment screen (his user number) on the dispatch list's row
+    ''' that the save of the sale wrote.
     ''' </summary>
-    Private Sub SaveDeleviry(ByVal DriverName As String)
-        Dim drivers As DataTable = oInvoice.Get_DriversByStatus(-1)
-        Dim driverID As Integer = 0
-        For Each row As DataRow In drivers.Rows
-            If row(1).ToString = DriverName Then driverID = Val(row(0).ToString)
-        Next
-        oInvoice.InsertDriverDispatch(lblInvoiceNumber.Text, Dadress, Cphone, Driverdate, DriverTime, 0, driverID, DriverName, dTotalPrice, Val(cmdCustumerName.SelectedValue), cmdCustumerName.Text)
+    Private Sub SaveDeleviry(ByVal DriverID As String)
+        Dim driver() As DataRow = User.GetAll_Drivers(LocalBranchNo, CompID).Tables(0).Select("Users_ID = " & Val(DriverID))
+        oInvoice.UpdateDriverDispatch(oInvoice.iInv_No, Date.Now, 0, Val(DriverID), If(driver.Length > 0, driver(0)("User_Full_Name").ToString, ""))
     End Sub
 
     ''' <summary>

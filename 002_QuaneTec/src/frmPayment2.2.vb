@@ -323,9 +323,10 @@ Partial Public Class frmPayment2
         cmdCustomer.DisplayMember = "Cust_Name"
         cmdCustomer.ValueMember = "Cust_ID"
         cmdCustomer.SelectedValue = SelectedValueCustomerCombo
-        cmbDriver.DataSource = User.GetAll_Drivers(LocalBranchNo, CompID).Tables(0)
+        ' The members come before DataSource, so that SelectedValue is the driver's number.
         cmbDriver.DisplayMember = "User_Full_Name"
         cmbDriver.ValueMember = "Users_ID"
+        cmbDriver.DataSource = User.GetAll_Drivers(LocalBranchNo, CompID).Tables(0)
         iOrder_Type_No = enmOrderType.Takeaway
         If FromTable Then
             RB_Table.Checked = True
@@ -486,8 +487,10 @@ Partial Public Class frmPayment2
     Private Sub ShowDriver(ByVal bShow As Boolean)
         cmbDriver.Visible = bShow
         lbl_Driver.Visible = bShow
-        dtpDriver.Visible = bShow Or RB_Order.Checked
-        mtbDriver.Visible = bShow Or RB_Order.Checked
+        dtpDriver.Visible = bShow
+        mtbDriver.Visible = bShow
+        ' Only a delivery that shows its driver takes him.
+        DriverName = If(bShow, cmbDriver.SelectedValue?.ToString, Nothing)
     End Sub
 
     Private Sub RB_Table_CheckedChanged(sender As Object, e As EventArgs) Handles RB_Table.CheckedChanged
@@ -538,7 +541,7 @@ Partial Public Class frmPayment2
     End Sub
 
     ''' <summary>
-    ''' An order for later takes the date and time in the driver boxes.
+    ''' An order for later is saved as a takeaway, with no date or time of its own.
     ''' </summary>
     Private Sub RB_Order_CheckedChanged(sender As Object, e As EventArgs) Handles RB_Order.CheckedChanged
         If RB_Order.Checked Then iOrder_Type_No = enmOrderType.Takeaway

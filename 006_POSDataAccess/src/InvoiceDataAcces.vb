@@ -330,9 +330,9 @@ Partial Public Class InvoiceDataAcces
         oSqlCommand.Parameters.AddWithValue("@D_Address", D_Address)
         oSqlCommand.Parameters.AddWithValue("@D_PhoneNo", D_PhoneNo)
         oSqlCommand.Parameters.AddWithValue("@D_Date", D_Date)
-        ' When D_Time is exactly two spaces and a colon, the current local time in "u" format
-        ' (yyyy-MM-dd HH:mm:ssZ) is stored instead.
-        oSqlCommand.Parameters.AddWithValue("@D_Time", IIf(D_Time = "  :", Now.ToString("u"), D_Time))
+        ' When D_Time is exactly two spaces and a colon (an empty time box), the current local time
+        ' is stored instead, as a typed time is (HH:mm).
+        oSqlCommand.Parameters.AddWithValue("@D_Time", IIf(D_Time = "  :", Now.ToString("HH:mm"), D_Time))
         oSqlCommand.Parameters.AddWithValue("@Status", Status)
         oSqlCommand.Parameters.AddWithValue("@DriverID", DriverID)
         oSqlCommand.Parameters.AddWithValue("@DriverName", DriverName)
