@@ -335,9 +335,10 @@ Partial Public Class frmPayment2
         End If
         ShowDriver(RB_Delivery2.Checked Or RB_DeleviryPend.Checked)
         ShowOptionBoxes(sender, e)
-        ' A reservation closed from the table diagram is paid in full at once.
+        ' A reservation closed from the table diagram is paid in full at once, once the dialog
+        ' runs: a Close inside Load does not end ShowDialog under Mono.
         If bCloseTheInvoiceAutomaticForTableReservation = True Then
-            btnDone_Click(sender, e)
+            BeginInvoke(New Action(Sub() btnDone_Click(sender, e)))
         End If
     End Sub
 
