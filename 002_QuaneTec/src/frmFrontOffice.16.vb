@@ -62,12 +62,14 @@ Partial Public Class frmFrontOffice
                         frmHoldTable.sCustmerName = cmdCustumerName.Text
                         Dim dtTAblSettings As DataTable
                         ' If a table is already attached to the order, it is reused without
-                        ' asking. Otherwise the cashier picks one in the dialog.
-                        If nR_ID <> -1 Then
+                        ' asking, but for a split. Otherwise the cashier picks one in the dialog
+                        ' (in a split, also the lines that go to it, out of these).
+                        If nR_ID <> -1 And Not IsSplitAndMarge Then
                             frmHoldTable.nTableNumber = nR_ID
                         Else
+                            dtBackFromSplitTables = dtsAllTable.Tables(0)
                             frmHoldTable.ShowDialog()
-                            nR_ID = frmHoldTable.nTableNumber
+                            If Not IsSplitAndMarge Then nR_ID = frmHoldTable.nTableNumber
                             ' A returned number above 300 is not used as the table. The first cell
                             ' of GetTabelNumber replaces it.
                             If nR_ID > 300 Then
@@ -82,6 +84,15 @@ Partial Public Class frmFrontOffice
                         ' bIsDoneHoldeOfSysIsAutoRepair is set to False, so the customer selection
                         ' is kept.
                         If frmHoldTable.nTableNumber <> -1 Then
+                            ' A split holds the lines left on their own table, then the picked
+                            ' ones that the dialog handed back on the picked table.
+                            If IsSplitAndMarge Then
+                                Dim Rest_Table As New Invoice
+                                Rest_Table.iTable_No = nR_ID
+                                Rest_Table.AddNew_SlaveWTable(dtsAllTable.Tables(0), cmdCustumerName.Text, IsWithServices(), Invoice.GetMaxOrderNo(nR_ID), WaterID, TabelSetNo, mTabel, sCustomerCarNumber, Val(tbLastOdometer.Text), Val(tbCurrentOdometer.Text), CInt(cmdCustumerName.SelectedValue), WaterIdBeforeSplit, LocalBranchNo)
+                                dtsAllTable.Tables(0).Rows.Clear()
+                                dtsAllTable.Tables(0).Merge(dtBackFromSplitTables)
+                            End If
                             flag.Text = 1
                             nR_ID = frmHoldTable.nTableNumber
                             Dim Hold_Table As New Invoice

@@ -458,6 +458,7 @@ Partial Class frmFrontOffice
         Me.btn_SplitTables.Size = New System.Drawing.Size(90, 40)
         Me.btn_SplitTables.Text = "SplitTables"
         Me.btn_SplitTables.UseVisualStyleBackColor = True
+        Me.btn_SplitTables.Visible = False
         Me.btn_SplitTables.Name = "btn_SplitTables"
         '
         'lblP2

@@ -57,10 +57,14 @@ Partial Public Class frmFrontOffice
         tbBarCode.Focus()
     End Sub
 
-    ''' <summary>Holds the order again in split-and-merge mode, so part of it goes to another table.</summary>
+    ''' <summary>
+    ''' Holds the order again in split-and-merge mode: the lines picked in the table picker go to
+    ''' the table picked there, the rest stays on this one; the next Hold is a plain one again.
+    ''' </summary>
     Private Sub btn_SplitTables_Click(sender As Object, e As EventArgs) Handles btn_SplitTables.Click
         IsSplitAndMarge = True
         HoledTable(sender, e)
+        IsSplitAndMarge = False
     End Sub
 
     ''' <summary>The chosen price level (1 to 3) redraws the items at that price.</summary>

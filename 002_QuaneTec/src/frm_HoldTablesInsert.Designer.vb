@@ -24,6 +24,7 @@ Partial Class frm_HoldTablesInsert
     Private Sub InitializeComponent()
         Me.flpHoldTables = New System.Windows.Forms.FlowLayoutPanel()
         Me.btn_Close = New System.Windows.Forms.Button()
+        Me.clbSplitLines = New System.Windows.Forms.CheckedListBox()
         Me.SuspendLayout()
         '
         'flpHoldTables
@@ -32,6 +33,15 @@ Partial Class frm_HoldTablesInsert
         Me.flpHoldTables.Location = New System.Drawing.Point(8, 8)
         Me.flpHoldTables.Size = New System.Drawing.Size(600, 380)
         Me.flpHoldTables.Name = "flpHoldTables"
+        '
+        'clbSplitLines
+        '
+        Me.clbSplitLines.CheckOnClick = True
+        Me.clbSplitLines.Font = New System.Drawing.Font("Tahoma", 12.0!)
+        Me.clbSplitLines.Location = New System.Drawing.Point(8, 8)
+        Me.clbSplitLines.Size = New System.Drawing.Size(260, 380)
+        Me.clbSplitLines.Visible = False
+        Me.clbSplitLines.Name = "clbSplitLines"
         '
         'btn_Close
         '
@@ -55,6 +65,7 @@ Partial Class frm_HoldTablesInsert
         Me.CancelButton = Me.btn_Close
         Me.Controls.Add(Me.btn_Close)
         Me.Controls.Add(Me.flpHoldTables)
+        Me.Controls.Add(Me.clbSplitLines)
         Me.Name = "frm_HoldTablesInsert"
         Me.ResumeLayout(False)
         Me.PerformLayout()
@@ -63,4 +74,5 @@ Partial Class frm_HoldTablesInsert
 
     Friend WithEvents flpHoldTables As System.Windows.Forms.FlowLayoutPanel
     Friend WithEvents btn_Close As System.Windows.Forms.Button
+    Friend WithEvents clbSplitLines As System.Windows.Forms.CheckedListBox
 End Class
