@@ -421,6 +421,7 @@ Partial Class frmFrontOffice
         Me.btn_Alart.Size = New System.Drawing.Size(90, 40)
         Me.btn_Alart.Text = "Alart"
         Me.btn_Alart.UseVisualStyleBackColor = True
+        Me.btn_Alart.Visible = False
         Me.btn_Alart.Name = "btn_Alart"
         '
         'FlowLayoutPanel1

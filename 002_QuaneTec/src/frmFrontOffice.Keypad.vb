@@ -21,9 +21,11 @@ Partial Public Class frmFrontOffice
         tbBarCode.Focus()
     End Sub
 
-    ''' <summary>Shows the items that fell to their minimum stock during this sale.</summary>
+    ''' <summary>Shows the items that fell to their minimum stock during this sale, by name.</summary>
     Private Sub btn_Alart_Click(sender As Object, e As EventArgs) Handles btn_Alart.Click
-        ShowMessage(ProductNameOutlimitOfRequest)
+        Using frm As New frm_Msg(ProductNameOutlimitOfRequest, False, 0)
+            frm.ShowDialog()
+        End Using
         ProductNameOutlimitOfRequest = ""
         btn_Alart.Visible = False
         tbBarCode.Focus()
