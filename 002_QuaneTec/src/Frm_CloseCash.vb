@@ -36,7 +36,7 @@ Public Class Frm_CloseCash
             Dim cash As Double = GetCashBox()
             For Each payType As DataRow In PaymentType.GetAll_PaymentType.Tables(0).Rows
                 Dim system As Double = 0
-                For Each row As DataRow In dtInvoices.Select("payment_type_No = " & payType("Pymnt_Type_ID"))
+                For Each row As DataRow In dtInvoices.Select("payment_type_No = " & payType("Pymnt_Type_ID") & " AND (ISNULL(CardType, '') <> '' OR payment_type_No = " & CInt(frmPayment.PaymentsTypes.Credit) & ")")
                     system += Val(row("Paid_Value").ToString)
                 Next
                 Gv_multiPayment.Rows.Add(payType("Pymnt_Type_ID"), payType(If(InterfaceLanguage = InterfaceArabic, "ADesc", "EDesc")), "", If(payType("Pymnt_Type_ID") = frmPayment.PaymentsTypes.Cash, cash, system))
@@ -107,14 +107,18 @@ Public Class Frm_CloseCash
     End Sub
     ''' <summary>
     ''' Reads the point's invoices from FromDate to the end of ToDate (the full sales search, any
-    ''' bypass) and returns those paid in cash, the cash that the box should hold.
+    ''' bypass) and returns the cash that the box should hold, as the Z report counts it: the sales
+    ''' with no card type but on credit, less the period's returns. The other payment types show
+    ''' what that count leaves.
     ''' </summary>
     Private Function GetCashBox() As Double
         dtInvoices = POSBuissnes.SalesReportMaker.dtAllMasterInvoices(True, FromDate.ToString("dd/MM/yyyy"), ToDate.ToString("dd/MM/yyyy"), FromDate.ToString("HH:mm:ss"), "23:59:59", -1, -1, -1, -1, -1, -1, "Select All", 0, 0, POSBuissnes.CSModule.GetPos, -1)
         CashInvoice = 0
-        For Each row As DataRow In dtInvoices.Select("payment_type_No = " & frmPayment.PaymentsTypes.Cash)
+        For Each row As DataRow In dtInvoices.Select("ISNULL(CardType, '') = '' AND payment_type_No <> " & CInt(frmPayment.PaymentsTypes.Credit))
             CashInvoice += Val(row("Paid_Value").ToString)
         Next
-        Return CashInvoice
+        Dim RetProfit, RetValue, RetValueWithTax, RetCost As Object
+        POSBuissnes.SalesReportMaker.dtAllCostAndTotalValueOfReturnProduct(FromDate.ToString("dd/MM/yyyy"), ToDate.ToString("dd/MM/yyyy"), FromDate.ToString("HH:mm:ss"), "23:59:59", RetProfit, RetValue, RetValueWithTax, RetCost, -1, modGame.CompanyIncludeTax, modGame.SalePriceType, -1, -1, -1, POSBuissnes.CSModule.GetPos)
+        Return CashInvoice - Val(RetValueWithTax)
     End Function
 End Class
