@@ -16,6 +16,7 @@ Partial Public Class MainForm
     ''' </summary>
     Private Sub MainForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ChangeLanguage(Me)
+        TimerScreen1.Start()
         GetPointInfo()
         SetTitleForm()
         If Contract = 1 Then

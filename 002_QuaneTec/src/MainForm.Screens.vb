@@ -385,9 +385,14 @@
         End If
     End Sub
 
-    ''' <summary>Refreshes order screen 1 while it is shown; nothing here starts the timer.</summary>
+    ''' <summary>
+    ''' Refreshes order screen 1 while it is open (the screen that the login or the Screen orders
+    ''' button opened), so that it shows the orders sold or held since; the load starts the timer.
+    ''' </summary>
     Private Sub TimerScreen1_Tick(sender As Object, e As EventArgs) Handles TimerScreen1.Tick
-        If ofrmOrderSecreen.Visible Then ofrmOrderSecreen.btnExecute_Click()
+        For Each screen As frm_OrderSecreen1X In Application.OpenForms.OfType(Of frm_OrderSecreen1X)().ToList()
+            screen.btnExecute_Click()
+        Next
     End Sub
 
     Private Sub صلاحياتالمستخدمينToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles صلاحياتالمستخدمينToolStripMenuItem.Click

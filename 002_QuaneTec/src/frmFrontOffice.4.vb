@@ -82,6 +82,10 @@ Partial Public Class frmFrontOffice
         oInvoice = New Invoice
 
         FillAllSettings()
+        ' Order screen 1's keys are those of its Screens row, while it is switched on for this point.
+        For Each row As DataRow In CType(POSBuissnes.ScreensSettings.GetScreensActivation(PointNumber), DataTable).Select("ScreenNo = 1")
+            F1MN = row("MoveNext").ToString : F1MP = row("MovePrev").ToString : F1P5 = row("Position5").ToString
+        Next
         ' The handlers are attached once the customers are bound and the currency is known, so
         ' binding and the designer's label texts do not fire them.
         AddHandler cmdCustumerName.SelectedIndexChanged, AddressOf cmdCustumerName_SelectedValueChanged
@@ -113,6 +117,8 @@ Partial Public Class frmFrontOffice
 
         If ActiveScreens = True Then
             If CSModule.PosFromTxt = "1" Then
+                ' Screen 1 takes its keys while it is open on this till.
+                ofrmOrderSecreen = Application.OpenForms.OfType(Of frm_OrderSecreen1X)().FirstOrDefault()
                 Dim pF1KEY, pF1KP, pF2KEY, pF2KP, pF3KEY, pF3KP, pF4KEY, pF4KP, pF5KEY, pF5KP, pF6KEY, pF6KP As Keys
                 Dim pF1P5, pF2P5, pF3P5, pF4P5, pF5P5, pF6P5 As Keys
                 ' If a setting is empty or does not parse, TryParse leaves its key as Keys.None.
@@ -134,6 +140,9 @@ Partial Public Class frmFrontOffice
                 System.Enum.TryParse(Of Keys)(F4P5, pF4P5)
                 System.Enum.TryParse(Of Keys)(F5P5, pF5P5)
                 System.Enum.TryParse(Of Keys)(F6P5, pF6P5)
+                If ofrmOrderSecreen Is Nothing Then pF1KEY = Keys.None : pF1KP = Keys.None : pF1P5 = Keys.None
+                ' A key that the screen takes is not typed into the barcode box as well.
+                e.SuppressKeyPress = ofrmOrderSecreen IsNot Nothing AndAlso {pF1KEY, pF1KP, pF1P5}.Contains(e.KeyCode)
 
                 If Me.ActiveControl.Name = "tbBarCode" Then
 

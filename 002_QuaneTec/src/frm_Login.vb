@@ -228,11 +228,13 @@ Public Class frm_Login
                         Var.ShowCost = dtUserInformation.Rows(0)("OperSalesReport")
                         RecordingUserCheckInOut(frm.dtAdministratorInformation, enTypeChecked.checkIn)
                         UnVisibleKeyBoard(oskProcess)
-                        frm.Show()
-                        Me.Hide()
+                        ' The order screens open first, so that the window manager puts this window,
+                        ' mapped after them, in front (Mono's SendToBack comes before it maps them).
                         If arrsetting(163) = 1 Then
                             dfMe.btn_ScreenOrders_Click(sender, e, True)
                         End If
+                        frm.Show()
+                        Me.Hide()
                     ElseIf UserGroups.Cashier = dtUserInformation.Rows(0)("User_Group_No") Then
                         Dim [oF] As New frmFrontOffice
                         [oF].dtCashier = dtUserInformation
@@ -241,11 +243,13 @@ Public Class frm_Login
                         End If
                         RecordingUserCheckInOut([oF].dtCashier, enTypeChecked.checkIn)
                         UnVisibleKeyBoard(oskProcess)
-                        [oF].Show()
-                        Me.Hide()
+                        ' The order screens open first, so that the window manager puts this window,
+                        ' mapped after them, in front (Mono's SendToBack comes before it maps them).
                         If arrsetting(163) = 1 Then
                             dfMe.btn_ScreenOrders_Click(sender, e, True)
                         End If
+                        [oF].Show()
+                        Me.Hide()
                     ElseIf Not UserGroups.Administrator = dtUserInformation.Rows(0)("User_Group_No") And Not UserGroups.Cashier = dtUserInformation.Rows(0)("User_Group_No") Then
                         RecordingUserCheckInOut(dtUserInformation, enTypeChecked.checkIn)
                     Else

@@ -1066,6 +1066,7 @@ Partial Class frm_OrderSecreen1X
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.Controls.Add(Me.TableLayoutPanel1)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
+        Me.KeyPreview = True
         Me.Name = "frm_OrderSecreen"
         Me.TransparencyKey = System.Drawing.SystemColors.Control
         Me.TableLayoutPanel1.ResumeLayout(False)
