@@ -335,10 +335,12 @@ Partial Public Class frmPayment2
         End If
         ShowDriver(RB_Delivery2.Checked Or RB_DeleviryPend.Checked)
         ShowOptionBoxes(sender, e)
-        ' A reservation closed from the table diagram is paid in full at once, once the dialog
-        ' runs: a Close inside Load does not end ShowDialog under Mono.
+        ' A reservation closed from the table diagram is paid in full at once. Its Close inside
+        ' Load does not end ShowDialog under Mono while the sales screen is the active dialog;
+        ' the dialog's result does.
         If bCloseTheInvoiceAutomaticForTableReservation = True Then
-            BeginInvoke(New Action(Sub() btnDone_Click(sender, e)))
+            btnDone_Click(sender, e)
+            If bIsDoneAndSave Then DialogResult = DialogResult.OK
         End If
     End Sub
 
