@@ -232,6 +232,9 @@ Partial Public Class frm_OrderSecreen1X
                         CType(Me.TableLayoutPanel1.Controls(gbxName).Controls(dgvName), DataGridView).AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.AllCells
                         CType(Me.TableLayoutPanel1.Controls(gbxName).Controls(dgvName), DataGridView).DefaultCellStyle.WrapMode = DataGridViewTriState.True
                         CType(Me.TableLayoutPanel1.Controls(gbxName).Controls(dgvName), DataGridView).DataSource = ds2.Tables(0)
+                        ' Mono sizes the columns to the new lines only when asked, so an order
+                        ' moved into a slot would keep the widths of the one before it.
+                        CType(Me.TableLayoutPanel1.Controls(gbxName).Controls(dgvName), DataGridView).AutoResizeColumns()
                         If ds.Tables(0).Rows(i)(4).ToString = "0" Then
                             ' Records which table the lines came from: 0 for SlaveInv, 1 for
                             ' TempSlaveTable.
