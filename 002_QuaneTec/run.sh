@@ -16,6 +16,12 @@ cd "$root/002_QuaneTec/src/bin/Debug"
 [ -f Tos.txt ] || printf 'till' > Tos.txt
 [ -f water.txt ] || printf '0' > water.txt
 [ -f LoginLanguage.txt ] || printf '%s' "${POS_LANGUAGE:-1}" > LoginLanguage.txt
+# The login's internet check pings the host in the appSettings key InternetCheckHost (8.8.8.8 when
+# it is not set): here it is this machine.
+if ! grep -q 'key="InternetCheckHost"' QuaneTec.exe.config; then
+  grep -q '<appSettings>' QuaneTec.exe.config || sed -i 's|</configuration>|  <appSettings>\n  </appSettings>\n</configuration>|' QuaneTec.exe.config
+  sed -i 's|<appSettings>|<appSettings>\n    <add key="InternetCheckHost" value="127.0.0.1" />|' QuaneTec.exe.config
+fi
 export LANG=en_GB.UTF-8 MONO_IOMAP=all PATH="$root/stubs/Programs:$PATH" POS_SPOOL="${POS_SPOOL:-$PWD/spool}"
 cp -f "$root/stubs/Programs/opendrw" . 2>/dev/null || true
 if [ -n "${DISPLAY:-}" ]; then exec mono QuaneTec.exe; else exec xvfb-run -a mono QuaneTec.exe; fi

@@ -446,7 +446,7 @@ Public Class A_SharedClass
         Dim reply As System.Net.NetworkInformation.PingReply
         Dim isInternetConnected As Boolean = False
 
-        reply = myPing.Send("8.8.8.8")
+        reply = myPing.Send(If(Global.System.Configuration.ConfigurationManager.AppSettings("InternetCheckHost"), "8.8.8.8"))
         Try
             If reply.Status = System.Net.NetworkInformation.IPStatus.Success Then
                 isInternetConnected = True

@@ -456,7 +456,7 @@ Public Class clsShared
 
 
         Try
-            myPingReply = myPing.Send("8.8.8.8") 'address of Google's primary public DNS server
+            myPingReply = myPing.Send(If(Global.System.Configuration.ConfigurationManager.AppSettings("InternetCheckHost"), "8.8.8.8")) 'address of Google's primary public DNS server, or the appSettings key InternetCheckHost
             If (myPingReply.Status = Net.NetworkInformation.IPStatus.Success) Then
                 _InternetStatus = True
             End If
