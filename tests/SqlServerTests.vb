@@ -20,9 +20,9 @@ Public Class SqlServerTests
     End Sub
 
     <Fact>
-    Public Sub ProcedureOutputParameterGivesTheNextNumber()
+    Public Sub ProcedureOutputParameterGivesTheLastNumber()
         BankData.AddBank(700, "سبعمائة", "Seven hundred")
-        Assert.Equal(CInt(BankData.SelectAll_BankInformations().Tables(0).Compute("MAX(Bank_ID)", "")) + 1, BankData.SelectLastSrl_Bank())
+        Assert.Equal(CInt(BankData.SelectAll_BankInformations().Tables(0).Compute("MAX(Bank_ID)", "")), BankData.SelectLastSrl_Bank())
     End Sub
 
     Private Shared Function OfferRows(ParamArray rows As Object()()) As DataTable

@@ -623,10 +623,12 @@ CREATE TABLE [dbo].[CustomersGroups] (
     [ZIP_ID] int NULL DEFAULT 0
 );
 GO
--- In the order of its insert: FillCustomerGroupStatusCombos takes the key from column 0 and the text from 1.
+-- In the order of its insert: FillCustomerGroupStatusCombos takes the key from column 0 and the text
+-- from 1, or from 2 (the English name) in the English interface.
 CREATE TABLE [dbo].[CustomersGroups_Status] (
     [CustGrp_Status_ID] int NULL DEFAULT 0,
     [CustGrp_Status_Desc] nvarchar(255) NULL,
+    [CustGrp_Status_EDesc] nvarchar(255) NULL,
     [CompID] int NULL DEFAULT 0,
     [BranchID] int NULL DEFAULT 0
 );
@@ -2740,6 +2742,8 @@ UPDATE SettingsProgram SET Status = N'20' WHERE ID = 260;
 -- Setting 242 (arrSetting(241)) is BlackStart, the wait tab's start number of its orders (1000 or
 -- more); the login deletes held orders and tables from it up when it finds no internet.
 UPDATE SettingsProgram SET Status = N'1000' WHERE ID = 242;
+-- Setting 101 (arrSetting(100)) is the backup file's path, which the backup tab sets; empty is none.
+UPDATE SettingsProgram SET Status = N'' WHERE ID = 101;
 -- Setting 57 (arrSetting(56)) is the cash printer, one of the installed printers that the General
 -- tab lists: POS, the till's printer queue.
 UPDATE SettingsProgram SET Status = N'POS' WHERE ID = 57;
@@ -2801,7 +2805,7 @@ INSERT INTO Customers (Cust_ID, Cust_Name, Cust_Grp_No, Cust_Status_No, CompID, 
 INSERT INTO Customers (Cust_ID, Cust_Name, Cust_Grp_No, Cust_Status_No, CompID, BranchID, Register_Date) VALUES
  (2, N'offer', 1, 1, 1, 1, GETDATE()), (1000000, N'EBT customer', 1, 1, 1, 1, GETDATE()), (10000001, N'Visa customer', 1, 1, 1, 1, GETDATE());
 INSERT INTO CustomersGroups (Cust_Group_ID, Cust_Group_Name, Cust_Group_NameEng, Cust_Group_Status, Cust_Group_Discount, CompID, BranchID) VALUES (1, N'عام', N'General', 1, 0, 1, 1);
-INSERT INTO CustomersGroups_Status (CustGrp_Status_ID, CustGrp_Status_Desc, CompID, BranchID) VALUES (1, N'Active', 1, 1), (2, N'Inactive', 1, 1);
+INSERT INTO CustomersGroups_Status (CustGrp_Status_ID, CustGrp_Status_Desc, CustGrp_Status_EDesc, CompID, BranchID) VALUES (1, N'Active', N'Active', 1, 1), (2, N'Inactive', N'Inactive', 1, 1);
 INSERT INTO Stores (Store_ID, Store_AName, Store_EName, SalesStore, PurchasesStore, BranchNo, BranchID, CompID) VALUES (1, N'المخزن الرئيسي', N'Main store', 1, 1, 1, 1, 1);
 INSERT INTO Units (Unit_ID, Unit_ADesc, Unit_EDesc) VALUES (1, N'حبة', N'Piece');
 INSERT INTO Tax (Tax_ID, TaxARDesc, TAXEnDesc, Tax_Value, NORSANIAActive) VALUES (1, N'بدون ضريبة', N'No tax', 0, 1);
@@ -3148,7 +3152,7 @@ CREATE PROCEDURE [dbo].[SP_GetLastSrl_Bank]
     @BankID int OUTPUT
 AS
 BEGIN
-    SELECT @BankID = ISNULL(MAX(Bank_ID), 0) + 1 FROM [Banks];
+    SELECT @BankID = ISNULL(MAX(Bank_ID), 0) FROM [Banks];
     SELECT @BankID;
 END
 
@@ -3213,7 +3217,7 @@ CREATE PROCEDURE [dbo].[SP_GetLastSrl_BankBranch]
     @BankBranchID int OUTPUT
 AS
 BEGIN
-    SELECT @BankBranchID = ISNULL(MAX(Bank_Branch_ID), 0) + 1 FROM [BankBranches];
+    SELECT @BankBranchID = ISNULL(MAX(Bank_Branch_ID), 0) FROM [BankBranches];
     SELECT @BankBranchID;
 END
 
@@ -3292,7 +3296,7 @@ CREATE PROCEDURE [dbo].[SP_GetLastSrl_Cities]
     @BranchID int = NULL
 AS
 BEGIN
-    SELECT @CitiesID = ISNULL(MAX(ID), 0) + 1 FROM [Tbl_Cities] WHERE CompID = @CompID AND BranchID = @BranchID;
+    SELECT @CitiesID = ISNULL(MAX(ID), 0) FROM [Tbl_Cities] WHERE CompID = @CompID AND BranchID = @BranchID;
     SELECT @CitiesID;
 END
 
@@ -3444,7 +3448,7 @@ CREATE PROCEDURE [dbo].[SP_GetLastSrl_ContractGroup]
     @CustGroupID int OUTPUT
 AS
 BEGIN
-    SELECT @CustGroupID = ISNULL(MAX(Cust_Group_ID), 0) + 1 FROM [ContractGroups];
+    SELECT @CustGroupID = ISNULL(MAX(Cust_Group_ID), 0) FROM [ContractGroups];
     SELECT @CustGroupID;
 END
 
@@ -3529,7 +3533,7 @@ CREATE PROCEDURE [dbo].[SP_GetLastSrl_CustomerGroup]
     @BranchID int = NULL
 AS
 BEGIN
-    SELECT @CustGroupID = ISNULL(MAX(Cust_Group_ID), 0) + 1 FROM [CustomersGroups] WHERE CompID = @CompID AND BranchID = @BranchID;
+    SELECT @CustGroupID = ISNULL(MAX(Cust_Group_ID), 0) FROM [CustomersGroups] WHERE CompID = @CompID AND BranchID = @BranchID;
     SELECT @CustGroupID;
 END
 
@@ -3956,10 +3960,11 @@ AS
 BEGIN
     DELETE FROM Branchs WHERE CompID = 1 AND BranchNo = 1;
     -- No server password is known at install: Pass is empty text, which the login decrypts once
-    -- the company has more than one branch.
+    -- the company has more than one branch. The wizard passes the database's name as @CompNote;
+    -- the branch note is that name too (the company step takes it as the database to back up).
     INSERT INTO Branchs (BranchNo, CompID, BranchNameAr, BranchNameEn, BranchNote, CompNote, DBName, IPAdress, Pass, LocalBranch,
                          BranchType, SalesStore, PurchasesStore, AdmainPoint, AlterNativePoint, IsConnected)
-    VALUES (1, 1, @ComputerName, @ComputerName, N'1', @CompNote, @DBName, @IPAdress, N'', 1, 1, 1, 1, 1, 1, 0);
+    VALUES (1, 1, @ComputerName, @ComputerName, @CompNote, @CompNote, @DBName, @IPAdress, N'', 1, 1, 1, 1, 1, 1, 0);
 END
 GO
 -- Customers (CustomerData): RETURN 0 saved, -1 the name is already used.
@@ -4018,7 +4023,7 @@ GO
 CREATE PROCEDURE [dbo].[SP_GetLastSrl_Customer] @CustID int = NULL OUTPUT, @CompID int = NULL, @BranchID int = NULL
 AS
 BEGIN
-    SELECT @CustID = ISNULL(MAX(Cust_ID), 0) + 1 FROM Customers WHERE CompID = @CompID AND BranchID = @BranchID;
+    SELECT @CustID = ISNULL(MAX(Cust_ID), 0) FROM Customers WHERE CompID = @CompID AND BranchID = @BranchID;
     SELECT @CustID;
 END
 GO
@@ -4360,7 +4365,7 @@ GO
 CREATE PROCEDURE [dbo].[SP_GetLastSrl_Company] @CompNo int = NULL OUTPUT
 AS
 BEGIN
-    SELECT @CompNo = ISNULL(MAX(Comp_ID), 0) + 1 FROM Company_Informations;
+    SELECT @CompNo = ISNULL(MAX(Comp_ID), 0) FROM Company_Informations;
     SELECT @CompNo;
 END
 GO
@@ -4381,14 +4386,15 @@ BEGIN
     RETURN 0;
 END
 GO
--- Billiard tables (clsBilliardsTables): RETURN 1 saved, -1 the name or number is already used.
+-- Billiard tables (clsBilliardsTables): RETURN 1 saved, -1 the number is already used (the tables
+-- card adds several tables of one name, numbered one after the other).
 CREATE PROCEDURE [dbo].[SP_AddNew_TableBilliard]
     @R_Name nvarchar(255) = NULL, @GroupBarcode nvarchar(255) = NULL, @R_ImageTable nvarchar(255) = NULL, @R_IsAvailable bit = NULL,
     @R_IsUsed bit = NULL, @R_RoomID int = NULL, @R_IsPerHour bit = NULL, @R_IsConnectedToPort bit = NULL,
     @R_CodeOpenTable nvarchar(255) = NULL, @R_CodeCloseTable nvarchar(255) = NULL, @R_TableNumber int = NULL
 AS
 BEGIN
-    IF EXISTS (SELECT 1 FROM TableReservation WHERE R_Name = @R_Name OR R_TableNumber = CAST(@R_TableNumber AS nvarchar(50)))
+    IF EXISTS (SELECT 1 FROM TableReservation WHERE R_TableNumber = CAST(@R_TableNumber AS nvarchar(50)))
         RETURN -1;
     INSERT INTO TableReservation (R_ID, R_Name, R_TableBarcode, R_ImagePath, R_IsAvailable, R_IsUsed, R_RoomID, R_IsPerHour,
         R_IsConnectedToPort, R_CodeOpenTable, R_CodeCloseTable, R_TableNumber)

@@ -74,9 +74,9 @@ Public Class frm_CustomerGroup
         txtCustGNo.Enabled = True
         txtCustGNo.Focus()
         ' Setting Text fires txtCustGNo_TextChanged, which loads any group stored under this
-        ' number; the lines below then reset discount, status and the flag for a new entry. Val
-        ' yields 0 when the returned serial is not numeric.
-        txtCustGNo.Text = Val(CustomerGroup.GetLastSrl_CustomerGroup(CompID, cmbBranches.SelectedValue))
+        ' number; the lines below then reset discount, status and the flag for a new entry. The
+        ' new number is the last serial plus one.
+        txtCustGNo.Text = Val(CustomerGroup.GetLastSrl_CustomerGroup(CompID, cmbBranches.SelectedValue)) + 1
         txtCustGNo.SelectAll()
         txtGroupDiscount.Text = 0
         cmbCustGstatus.SelectedIndex = 0

@@ -105,7 +105,7 @@ Public Class frm_DbName
 
                                     Result = POSBuissnes.PointOfSales.DeletePoints_Informations(1, 1)
                                     Result = POSBuissnes.PointOfSales.AddPoints_Informations(1, "Pos1", "Pos1",
-                                                                    1, DeviceUserName, DeviceUserName, "",
+                                                                    1, DeviceUserName, Decrypt(""), DbName,
                                                                         "", "", "", "", 1)
                                 Catch ex As Exception
                                 End Try

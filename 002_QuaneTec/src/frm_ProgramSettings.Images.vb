@@ -19,7 +19,7 @@ Partial Public Class frm_ProgramSettings
 
     Private Sub btnOpenPath_Click(sender As Object, e As EventArgs) Handles btnOpenPath.Click
         Using dlg As New FolderBrowserDialog
-            If dlg.ShowDialog() = DialogResult.OK Then txtBackupPath.Text = dlg.SelectedPath
+            If dlg.ShowDialog() = DialogResult.OK Then txtBackupPath.Text = System.IO.Path.Combine(dlg.SelectedPath, My.Settings.dbName & ".bak")
         End Using
     End Sub
 End Class

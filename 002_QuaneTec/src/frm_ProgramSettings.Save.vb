@@ -36,6 +36,7 @@ Partial Public Class frm_ProgramSettings
         programsettings.SaveSetting(point, CB_MessageOnExit.Checked, "99", DBNull.Value, CompID, LocalBranchNo)
         programsettings.SaveSetting(point, arrSetting(99), "100", txtBackupPassword.Text, CompID, LocalBranchNo)
         programsettings.SaveSetting(point, txtBackupPath.Text, "101", DBNull.Value, CompID, LocalBranchNo)
+        bckPath = txtBackupPath.Text
         programsettings.SaveSetting(point, CB_AutoBackup.Checked, "150", DBNull.Value, CompID, LocalBranchNo)
         programsettings.SaveSetting(point, txtBackupPathAcc.Text, "221", DBNull.Value, CompID, LocalBranchNo)
         Call New frm_Msg(ChangeMessages("UpdateSuccessfully"), False, 0).ShowDialog()
