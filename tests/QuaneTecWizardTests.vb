@@ -45,6 +45,10 @@ Public Class QuaneTecWizardTests
             Assert.Equal(1, points)
             Assert.Equal("admin", POSDataAccess.UserData.SelectAll_UserInformations(1, 1).Tables(0).Rows(0)("User_Login_Name"))
             Assert.Equal(Branchs.GetBranchsInformations_ByID(1, 1).Rows(0)("BranchNote").ToString(), company)
+            ' The branch note, which the company step takes as the database to back up, and point 1's
+            ' database are the wizard's database.
+            Assert.Equal(name, company)
+            Assert.Equal(name, Branchs.GetBranchsInformationsToTransferPoint(1).Rows(0)("DataBaseName"))
             Assert.Equal(company, POSBuissnes.Company.GetAll_CompanyInformations().Tables(0).Rows(0)("Comp_AName"))
         Finally
             Directory.SetCurrentDirectory(db.Folder)

@@ -30,7 +30,7 @@ Public Class WizardDatabase
         File.WriteAllText(Path.Combine(Folder, "Tos.txt"), "till")
         DataInserted = BranchsData.InsertData("superdemo", Name, Net.Dns.GetHostName(), "")
         PointOfSalesData.DeletePoints_Informations(1, 1)
-        PointOfSalesData.AddPoints_Informations("1", "Pos1", "Pos1", 1, Net.Dns.GetHostName(), Net.Dns.GetHostName(), "", "", "", "", "", 1)
+        PointOfSalesData.AddPoints_Informations("1", "Pos1", "Pos1", 1, Net.Dns.GetHostName(), Server, Name, "", "", "", "", 1)
     End Sub
 
     Public Function Scalar(sql As String) As Object

@@ -2742,8 +2742,9 @@ UPDATE SettingsProgram SET Status = N'20' WHERE ID = 260;
 -- Setting 242 (arrSetting(241)) is BlackStart, the wait tab's start number of its orders (1000 or
 -- more); the login deletes held orders and tables from it up when it finds no internet.
 UPDATE SettingsProgram SET Status = N'1000' WHERE ID = 242;
--- Setting 101 (arrSetting(100)) is the backup file's path, which the backup tab sets; empty is none.
-UPDATE SettingsProgram SET Status = N'' WHERE ID = 101;
+-- Settings 101 and 222 (arrSetting(100) and (221)) are the backup files' paths, which the backup tab
+-- sets; empty is none.
+UPDATE SettingsProgram SET Status = N'' WHERE ID IN (101, 222);
 -- Setting 57 (arrSetting(56)) is the cash printer, one of the installed printers that the General
 -- tab lists: POS, the till's printer queue.
 UPDATE SettingsProgram SET Status = N'POS' WHERE ID = 57;
