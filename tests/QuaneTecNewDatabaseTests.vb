@@ -34,7 +34,7 @@ Public Class QuaneTecNewDatabaseTests
     <Fact>
     Public Sub InternetCheckPingsTheHostOfItsSetting()
         Assert.Equal("127.0.0.1", Configuration.ConfigurationManager.AppSettings("InternetCheckHost"))
-        Assert.True(New A_SharedClass().HasInternetConnection())
+        Assert.True(New POSBuissnes.A_SharedClass().HasInternetConnection())
     End Sub
 
     ' The General tab saves a changed discount with the seeded cash printer, and says so.
@@ -44,6 +44,7 @@ Public Class QuaneTecNewDatabaseTests
         OnSta(Sub()
                   Using s As New frm_ProgramSettings
                       s.Show()
+                      s.integrationTab.SelectedTab = s.TabP_GeneralSetting
                       s.txtDescountValue.Text = "6"
                       WhenOpen(Of frm_Msg)(Sub(m)
                                                said = m.lbl_Msg.Text
@@ -67,7 +68,7 @@ Public Class QuaneTecNewDatabaseTests
             lines.Columns.Add(c)
         Next
         lines.Rows.Add(1, False, 1.5, 1.5, 0, "NB2", "Juice", 1, 1, 2.5, 0, 0.5, 0, 0, 0, "NB2")
-        Assert.Equal(1, New InvoiceDataAcces().AddNew_MasterInvoice(2701, Date.Today, Date.Now, 1, 1, 1, 1, 1, 1, 1, Date.Today.Year, 3.75, 1, 1, 1, -1, "-1", "-1", "-1", -1, -1, 3.75, "-1",
+        Assert.Equal(1, New POSDataAccess.InvoiceDataAcces().AddNew_MasterInvoice(2701, Date.Today, Date.Now, 1, 1, 1, 1, 1, 1, 1, Date.Today.Year, 3.75, 1, 1, 1, -1, "-1", "-1", "-1", -1, -1, 3.75, "-1",
                                                                    lines, "", "", "", "", "", "", "0", 1, 0, "", 0, 1, 1, -1, False, "0", False))
         Assert.Equal(17.5, CDbl(db.Scalar("SELECT P_Current_Qnty FROM Products WHERE P_ID = N'NB2'")))
     End Sub
@@ -98,12 +99,15 @@ Public Class QuaneTecNewDatabaseTests
     ' writes it to the path just saved on the backup tab.
     <Fact>
     Public Sub BackupWritesThisTillsDatabaseToTheBackupTabsPath()
+        ' The backup tab shows when the General tab's ShowBackup (setting 219) is on.
+        db.Scalar("UPDATE SettingsProgram SET Status = N'1' WHERE ID = 219")
         OnSta(Sub()
                   Using back As New Form, company As New frm_CompanyInfoSetting(back)
                       company.Show()
                   End Using
                   Using s As New frm_ProgramSettings
                       s.Show()
+                      s.integrationTab.SelectedTab = s.TabP_TabBackup
                       s.txtBackupPath.Text = Path.Combine(db.Folder, "till.bak")
                       WhenOpen(Of frm_Msg)(Sub(m) m.Close())
                       s.btn_BackupSettingsSave.PerformClick()
@@ -115,6 +119,7 @@ Public Class QuaneTecNewDatabaseTests
               End Sub)
         Assert.Equal(db.Name, QuaneTec.My.MySettings.Default.dbName)
         Assert.Single(Directory.GetFiles(db.Folder, "till*.Bak"))
+        db.Scalar("UPDATE SettingsProgram SET Status = N'0' WHERE ID = 219")
     End Sub
 
     ' "Add 4 tables" on the tables card adds four tables of the name, numbered from the one typed.
