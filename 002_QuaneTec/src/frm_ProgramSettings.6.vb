@@ -384,7 +384,7 @@ Partial Public Class frm_ProgramSettings
 
     End Sub
 
-    Private Sub btn_BackAPI_Click(sender As Object, e As EventArgs) Handles btn_Back2.Click, btn_Back3.Click, btn_Back5.Click, btn_Back6.Click, btn_Back7.Click, btn_Back8.Click, btn_Back9.Click, btn_InvoiceBack.Click
+    Private Sub btn_BackAPI_Click(sender As Object, e As EventArgs) Handles btn_Back2.Click, btn_Back3.Click, btn_Back5.Click, btn_Back6.Click, btn_Back7.Click, btn_Back8.Click, btn_Back9.Click, btn_InvoiceBack.Click, btn_BackAPI.Click, Btn_MBack.Click, btn_BackBlack.Click, btn_BackTransTax.Click
         Me.Close()
     End Sub
 

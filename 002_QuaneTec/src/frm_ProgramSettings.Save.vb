@@ -66,7 +66,7 @@ Partial Public Class frm_ProgramSettings
     End Sub
 
     ''' <summary>Each undo button reads the stored settings back into the form.</summary>
-    Private Sub btn_Undo_Click(sender As Object, e As EventArgs) Handles btn_UndoBackupSettings.Click, btn_UndoSalesScreenSettings.Click, btn_InventoryUndo.Click, btn_OrderCancel.Click
+    Private Sub btn_Undo_Click(sender As Object, e As EventArgs) Handles btn_UndoBackupSettings.Click, btn_UndoSalesScreenSettings.Click, btn_InventoryUndo.Click, btn_OrderCancel.Click, btn_UndoPoint.Click
         fillDataSettings()
     End Sub
 
