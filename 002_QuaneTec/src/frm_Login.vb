@@ -917,6 +917,18 @@ Public Class frm_Login
             CheckDate()
         End If
     End Sub
+    ''' <summary>
+    ''' Shown again when the main window or the sales screen closes, the login lists the users as
+    ''' they are now (one made on the user card meanwhile), as its Load lists them.
+    ''' </summary>
+    Private Sub frmLogin_VisibleChanged(sender As Object, e As EventArgs) Handles MyBase.VisibleChanged
+        If Not Visible OrElse cmdUsersName.DataSource Is Nothing Then Exit Sub
+        If Tos = "1" Then
+            cmdUsersName.DataSource = User.GetAll_CasherInformations(LocalBranchNo, CompID).Tables(0)
+        Else
+            cmdUsersName.DataSource = User.GetAll_UserInformations(LocalBranchNo, CompID).Tables(0)
+        End If
+    End Sub
     Public Sub PostData(ByRef dt As DataTable, _ConstrServer As String)
         Dim post As New APIProject.ClsPosting
         Dim Response As Object = Nothing
