@@ -28,17 +28,35 @@ Partial Class frm_ZipCode
         Me.btn_Save = New System.Windows.Forms.Button()
         Me.btn_Delete = New System.Windows.Forms.Button()
         Me.btn_Close = New System.Windows.Forms.Button()
+        Me.lbl_Region = New System.Windows.Forms.Label()
+        Me.cmbRegion = New System.Windows.Forms.ComboBox()
         Me.SuspendLayout()
         '
         'gvZipCode
         '
         Me.gvZipCode.AllowUserToAddRows = False
         Me.gvZipCode.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.gvZipCode.Location = New System.Drawing.Point(8, 8)
-        Me.gvZipCode.Size = New System.Drawing.Size(300, 250)
+        Me.gvZipCode.Location = New System.Drawing.Point(8, 40)
+        Me.gvZipCode.Size = New System.Drawing.Size(300, 218)
         Me.gvZipCode.ReadOnly = True
         Me.gvZipCode.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.gvZipCode.Name = "gvZipCode"
+        '
+        'lbl_Region
+        '
+        Me.lbl_Region.Font = New System.Drawing.Font("Tahoma", 10.0!)
+        Me.lbl_Region.Location = New System.Drawing.Point(8, 10)
+        Me.lbl_Region.Size = New System.Drawing.Size(80, 23)
+        Me.lbl_Region.Text = "Region"
+        Me.lbl_Region.Name = "lbl_Region"
+        '
+        'cmbRegion
+        '
+        Me.cmbRegion.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbRegion.Font = New System.Drawing.Font("Tahoma", 10.0!)
+        Me.cmbRegion.Location = New System.Drawing.Point(93, 8)
+        Me.cmbRegion.Size = New System.Drawing.Size(215, 24)
+        Me.cmbRegion.Name = "cmbRegion"
         '
         'lblZipCode
         '
@@ -99,6 +117,8 @@ Partial Class frm_ZipCode
         Me.Controls.Add(Me.txtZipCode)
         Me.Controls.Add(Me.lblZipCode)
         Me.Controls.Add(Me.gvZipCode)
+        Me.Controls.Add(Me.cmbRegion)
+        Me.Controls.Add(Me.lbl_Region)
         Me.Name = "frm_ZipCode"
         Me.ResumeLayout(False)
         Me.PerformLayout()
@@ -111,4 +131,6 @@ Partial Class frm_ZipCode
     Friend WithEvents btn_Save As System.Windows.Forms.Button
     Friend WithEvents btn_Delete As System.Windows.Forms.Button
     Friend WithEvents btn_Close As System.Windows.Forms.Button
+    Friend WithEvents lbl_Region As System.Windows.Forms.Label
+    Friend WithEvents cmbRegion As System.Windows.Forms.ComboBox
 End Class

@@ -1,6 +1,7 @@
 Imports POSBuissnes
 ''' <summary>
-''' The zip codes of one region: add one, or delete the selected one.
+''' The zip codes of one region: add one, or delete the selected one. Opened without a region (from
+''' the main menu), the region is the one picked in its list.
 ''' </summary>
 Public Class frm_ZipCode
     Dim RegionID As Integer
@@ -16,6 +17,15 @@ Public Class frm_ZipCode
 
     Private Sub frmZipCode_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ChangeLanguage(Me)
+        cmbRegion.ValueMember = "ID"
+        cmbRegion.DisplayMember = If(InterfaceLanguage = InterfaceArabic, "ArName", "EnName")
+        cmbRegion.DataSource = POSBuissnes.Region.selectAllRegion()
+        cmbRegion.Enabled = (RegionID = -1)
+        If RegionID <> -1 Then
+            cmbRegion.SelectedValue = RegionID
+        ElseIf cmbRegion.SelectedValue IsNot Nothing Then
+            RegionID = cmbRegion.SelectedValue
+        End If
         FillZipCodes()
     End Sub
 
@@ -24,8 +34,13 @@ Public Class frm_ZipCode
         txtZipCode.Text = ""
     End Sub
 
+    Private Sub cmbRegion_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles cmbRegion.SelectionChangeCommitted
+        RegionID = cmbRegion.SelectedValue
+        FillZipCodes()
+    End Sub
+
     Private Sub btn_Save_Click(sender As Object, e As EventArgs) Handles btn_Save.Click
-        If txtZipCode.Text.Trim = "" Then Exit Sub
+        If txtZipCode.Text.Trim = "" OrElse RegionID = -1 Then Exit Sub
         POSBuissnes.Region.ZIPCODE_Insert(POSBuissnes.Region.GetMaxZIPNo() + 1, RegionID, txtZipCode.Text.Trim, LocalBranchNo)
         FillZipCodes()
     End Sub
