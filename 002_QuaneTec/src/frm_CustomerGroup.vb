@@ -330,7 +330,7 @@ Public Class frm_CustomerGroup
         Dim ds As DataSet = CustomerGroup.GetCustomerGroup_ByID(Val(txtCustGNo.Text), CompID, cmbBranches.SelectedValue)
         If ds.Tables(0).Rows.Count > 0 Then
             txtCustGName.Text = ds.Tables(0).Rows(0)(1).ToString
-            cmbCustGstatus.SelectedValue = ds.Tables(0).Rows(0)(2).ToString
+            cmbCustGstatus.SelectedValue = ds.Tables(0).Rows(0)(2)
             txtGroupDiscount.Text = ds.Tables(0).Rows(0)(3).ToString
             txtCustGNameEng.Text = ds.Tables(0).Rows(0)(4).ToString
             ' A NULL IsSyriaCust column counts as unchecked; otherwise the stored text is
