@@ -833,7 +833,8 @@ CREATE TABLE [dbo].[MainCategories] (
     [Cat_ADesc] nvarchar(255) NULL,
     [Cat_EDesc] nvarchar(255) NULL,
     [BranchID] int NULL DEFAULT 0,
-    [CompID] int NULL DEFAULT 0
+    [CompID] int NULL DEFAULT 0,
+    [lastcost] float NULL DEFAULT 0
 );
 GO
 CREATE TABLE [dbo].[Maintanace] (
