@@ -16,10 +16,11 @@ Partial Public Class MainForm
 
     ''' <summary>
     ''' Hides the main buttons while a child window is open; gModule.VisibleBtn shows them again
-    ''' when the children close.
+    ''' when the children close. The alerts list goes too (it would stand above the child); its
+    ''' badge shows it again.
     ''' </summary>
     Private Sub UnVisibleBtn()
-        For Each btn As Control In {btn_PurchaseReportMaker, btn_Pucchase, btn_Products, btn_SalesReport, btn_UserInformation, btn_SettingPrograme, btn_Tranning, btnInvoice, Btn_Accounting, btn_KeyBoard, FlowLayoutPanel1}
+        For Each btn As Control In {btn_PurchaseReportMaker, btn_Pucchase, btn_Products, btn_SalesReport, btn_UserInformation, btn_SettingPrograme, btn_Tranning, btnInvoice, Btn_Accounting, btn_KeyBoard, FlowLayoutPanel1, gv_data}
             btn.Visible = False
         Next
     End Sub
