@@ -81,6 +81,39 @@ Public Class QuaneTecBranchesTests
         AtTheBranch(Sub() Assert.Equal("Dates", db.Scalar("SELECT P_EDesc FROM Products WHERE P_ID = N'BR01'")))
     End Sub
 
+    ' The branches' update with main groups, sub groups and items ticked brings a new main group,
+    ' its sub group and two items to branch 2.
+    <Fact>
+    Public Sub BranchUpdateWithMainGroupsBringsTheGroupsAndItems()
+        db.Scalar("INSERT INTO MainCategories (Cat_ID, Cat_ADesc, Cat_EDesc, CompID, BranchID) VALUES (2826, N'Bakery', N'Bakery', 1, 1)")
+        db.Scalar("INSERT INTO SubCategories (Sub_Cat_ID, Sub_Cat_ADesc, Sub_Cat_EDesc, Cat_No, MainCategory_ID, CompID, BranchID) VALUES (2827, N'Bread', N'Bread', 2826, 2826, 1, 1)")
+        For Each id In {"BR2801", "BR2802"}
+            db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_Cat_No, P_SubCat_No, P_Price1, CompID, BranchID) VALUES (N'" & id & "', N'" & id & "', N'Rolls', N'Rolls', 2826, 2827, 2, 1, 1)")
+        Next
+        Dim atBranch = Function(sql As String)
+                           Using cn As New SqlClient.SqlConnection("Data Source=" & db.Server & ";User Id=sa;Password=pos;Initial Catalog=" & branchDb & ";"), cmd As New SqlClient.SqlCommand(sql, cn)
+                               cn.Open()
+                               Return cmd.ExecuteScalar()
+                           End Using
+                       End Function
+        Screens.OnSta(Sub()
+                          Using frm As New frm_BranchesUpdate
+                              frm.Show()
+                              frm.CB_UpdateMainCat.Checked = True
+                              frm.CB_UpdateSubCat.Checked = True
+                              frm.GV_TransferVouchers.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("Col_BranchNo").Value) = "2").Cells("chkCol").Value = True
+                              frm.Btn_Update.PerformClick()
+                              Dim until = Date.Now.AddSeconds(60)
+                              While frm.BackgroundWorker1.IsBusy AndAlso CInt(atBranch("SELECT COUNT(*) FROM Products WHERE P_ID LIKE N'BR280%'")) < 2 AndAlso Date.Now < until
+                                  Application.DoEvents()
+                              End While
+                          End Using
+                      End Sub)
+        Assert.Equal("Bakery", atBranch("SELECT Cat_EDesc FROM MainCategories WHERE Cat_ID = 2826"))
+        Assert.Equal("Bread", atBranch("SELECT Sub_Cat_EDesc FROM SubCategories WHERE Sub_Cat_ID = 2827"))
+        Assert.Equal(2, CInt(atBranch("SELECT COUNT(*) FROM Products WHERE P_ID LIKE N'BR280%'")))
+    End Sub
+
     ' A transfer of store 2 sets branch 2's stock of an item to what the head office's store 2
     ' holds less what the branch sold of it: 12 less 5.
     <Fact>
