@@ -268,7 +268,7 @@ Public Class frm_Contract
         If Validation() Then Exit Sub
         Dim Answer As MsgBoxResult
         ' The second button (No) is the default, so pressing Enter does not confirm.
-        Answer = MessageBox.Show(SharedFunction.ChangeMessages("Areyousureyouwanttoupdateinformation"), SharedFunction.ChangeMessages("EditRecord"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
+        Answer = MessageBox.Show(SharedFunction.ChangeMessages("AreYouSureYouWantToUpdateInformation"), SharedFunction.ChangeMessages("EditRecord"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
         ' DialogResult.Yes and MsgBoxResult.Yes both have the value 6, which makes this comparison
         ' hold.
         If Answer = MsgBoxResult.Yes Then

@@ -281,7 +281,7 @@ Public Class frm_ContractGroup
 
         ' DialogResult and MsgBoxResult both use 6 for Yes, so the cast compares correctly.
         ' Button2 makes No the default, so Enter alone does not confirm.
-        result = CType(MessageBox.Show(ChangeMessages("Areyousureyouwanttoupdateinformation"), ChangeMessages("EditRecord"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign), MsgBoxResult)
+        result = CType(MessageBox.Show(ChangeMessages("AreYouSureYouWantToUpdateInformation"), ChangeMessages("EditRecord"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign), MsgBoxResult)
 
 
         If result = MsgBoxResult.Yes Then

@@ -132,7 +132,7 @@ Public Class frm_Currency
         Else
 
             If Validation() Then Exit Sub
-            Dim Reply As MsgBoxResult = (MessageBox.Show(CStr(ChangeMessages("Areyousureyouwanttoupdateinformation")),
+            Dim Reply As MsgBoxResult = (MessageBox.Show(CStr(ChangeMessages("AreYouSureYouWantToUpdateInformation")),
                                                          CStr(ChangeMessages("EditRecord")),
                                                          MessageBoxButtons.YesNo, MessageBoxIcon.Question,
                                                          MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign))

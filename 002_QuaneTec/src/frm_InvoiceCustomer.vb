@@ -209,7 +209,7 @@ Public Class frm_InvoiceCustomer
             Exit Sub
         End If
         Dim Ans As MsgBoxResult
-        Ans = MessageBox.Show(ChangeMessages("Areyousureyouwanttoupdateinformation"), ChangeMessages("EditRecord"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
+        Ans = MessageBox.Show(ChangeMessages("AreYouSureYouWantToUpdateInformation"), ChangeMessages("EditRecord"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
 
         ' Answering No leaves the form in edit mode with the data intact.
         If Ans = MsgBoxResult.Yes Then

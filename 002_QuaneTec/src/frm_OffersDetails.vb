@@ -918,7 +918,7 @@ Public Class frm_OffersDetails
 
         ' DialogResult and MsgBoxResult share numeric values (Yes = 6), so the cast keeps the
         ' answer. Button2 makes No the default.
-        Dim Result As MsgBoxResult = CType(MessageBox.Show(ChangeMessages("Areyousureyouwanttoupdateinformation"), ChangeMessages("EditRecord"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2), MsgBoxResult)
+        Dim Result As MsgBoxResult = CType(MessageBox.Show(ChangeMessages("AreYouSureYouWantToUpdateInformation"), ChangeMessages("EditRecord"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2), MsgBoxResult)
 
         If Result = MsgBoxResult.Yes Then
 

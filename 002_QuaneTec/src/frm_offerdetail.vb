@@ -322,7 +322,7 @@ Public Class frm_offerdetail
         Dim msgRes As MsgBoxResult
 
         ' No is the default button, so Enter does not overwrite the offer.
-        msgRes = CType(MessageBox.Show(CStr(SharedFunction.ChangeMessages("Areyousureyouwanttoupdateinformation")), CStr(SharedFunction.ChangeMessages("Edit")), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2), MsgBoxResult)
+        msgRes = CType(MessageBox.Show(CStr(SharedFunction.ChangeMessages("AreYouSureYouWantToUpdateInformation")), CStr(SharedFunction.ChangeMessages("Edit")), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2), MsgBoxResult)
         If (msgRes = MsgBoxResult.Yes) Then
 
             ' dtTableInformation holds only the condition currently shown, so only that
