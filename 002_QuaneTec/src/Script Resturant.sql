@@ -4602,21 +4602,23 @@ BEGIN
                    AND (@BranchNo = -1 OR v.BranchID = @BranchNo)), 0) AS OpeningBalance;
 END
 GO
--- Supplier statement: purchases (credit) and payment vouchers (debit); second result the opening balance.
+-- Supplier statement: purchases (credit), their returns and payment vouchers (debit), whole days from the first date
+-- to the last (vouchers keep their time); purchase orders and store vouchers are no debt. Second result the opening balance.
 CREATE PROCEDURE [dbo].[SP_SupplierStatmentOfAccount] @Supplier_No int = NULL, @BranchID int = NULL, @FromDate datetime = NULL, @ToDate datetime = NULL
 AS
 BEGIN
-    SELECT 1 AS vType, m.Purchase_No AS DocNo, m.Sell_Date AS DocDate, m.SupplierInvoiceNumber AS Statment, CAST(0 AS float) AS Debit, m.Paid_Value AS Credit
+    SELECT 1 AS vType, m.Purchase_No AS DocNo, m.Sell_Date AS DocDate, m.SupplierInvoiceNumber AS Statment,
+           CASE WHEN m.Purchase_Status_No = 5 THEN m.Paid_Value ELSE 0 END AS Debit, CASE WHEN m.Purchase_Status_No = 5 THEN 0 ELSE m.Paid_Value END AS Credit
     FROM MasterPurchase m
-    WHERE m.Supplier_No = @Supplier_No AND m.Sell_Date BETWEEN @FromDate AND @ToDate AND (@BranchID IS NULL OR @BranchID = -1 OR m.Branch_No = @BranchID)
+    WHERE m.Supplier_No = @Supplier_No AND m.Purchase_Status_No IN (1, 5) AND m.Sell_Date BETWEEN CAST(@FromDate AS date) AND CAST(@ToDate AS date) AND (@BranchID IS NULL OR @BranchID = -1 OR m.Branch_No = @BranchID)
     UNION ALL
     SELECT 2, v.Pymnt_Vouch_ID, v.Pymnt_Vouch_Date, v.Statment, v.Pymnt_Vouch_Val, CAST(0 AS float)
     FROM Payment_Vouchers v
-    WHERE v.Paid_To = @Supplier_No AND v.Pymnt_Vouch_Date BETWEEN @FromDate AND @ToDate AND (@BranchID IS NULL OR @BranchID = -1 OR v.BranchID = @BranchID)
+    WHERE v.Paid_To = @Supplier_No AND CAST(v.Pymnt_Vouch_Date AS date) BETWEEN CAST(@FromDate AS date) AND CAST(@ToDate AS date) AND (@BranchID IS NULL OR @BranchID = -1 OR v.BranchID = @BranchID)
     ORDER BY DocDate, vType;
-    SELECT ISNULL((SELECT SUM(m.Paid_Value) FROM MasterPurchase m WHERE m.Supplier_No = @Supplier_No AND m.Sell_Date < @FromDate
+    SELECT ISNULL((SELECT SUM(CASE WHEN m.Purchase_Status_No = 5 THEN -m.Paid_Value ELSE m.Paid_Value END) FROM MasterPurchase m WHERE m.Supplier_No = @Supplier_No AND m.Purchase_Status_No IN (1, 5) AND m.Sell_Date < CAST(@FromDate AS date)
                    AND (@BranchID IS NULL OR @BranchID = -1 OR m.Branch_No = @BranchID)), 0)
-         - ISNULL((SELECT SUM(v.Pymnt_Vouch_Val) FROM Payment_Vouchers v WHERE v.Paid_To = @Supplier_No AND v.Pymnt_Vouch_Date < @FromDate
+         - ISNULL((SELECT SUM(v.Pymnt_Vouch_Val) FROM Payment_Vouchers v WHERE v.Paid_To = @Supplier_No AND v.Pymnt_Vouch_Date < CAST(@FromDate AS date)
                    AND (@BranchID IS NULL OR @BranchID = -1 OR v.BranchID = @BranchID)), 0) AS OpeningBalance;
 END
 GO
@@ -4625,9 +4627,9 @@ CREATE PROCEDURE [dbo].[SP_PrintPurchases] @CompID int = NULL, @BranchID int = N
 AS
 BEGIN
     SELECT m.Purchase_No, m.Sell_Date, m.Sell_Time, m.SupplierInvoiceNumber, m.Note, m.Paid_Value, sp.Sup_Name, sp.Sup_TaxNumber,
-           s.IndexRow, s.Item_Barcode, s.Products_Desc, s.Qty, s.Unit_Price, s.Discount_Per, s.Tax_Per, s.Bouns, s.ExpiryDate,
-           s.Qty * s.Unit_Price * (1 - ISNULL(s.Discount_Per, 0)) AS NetValue,
-           s.Qty * s.Unit_Price * (1 - ISNULL(s.Discount_Per, 0)) * (1 + ISNULL(s.Tax_Per, 0)) AS TotalValue
+           s.IndexRow, s.Item_Barcode, s.Products_Desc, s.Qty, s.Sell_Price AS Unit_Price, s.Discount_Per, s.Tax_Per, s.Bouns, s.ExpiryDate,
+           s.Qty * s.Sell_Price * (1 - ISNULL(s.Discount_Per, 0)) AS NetValue,
+           s.Qty * s.Sell_Price * (1 - ISNULL(s.Discount_Per, 0)) * (1 + ISNULL(s.Tax_Per, 0)) AS TotalValue
     FROM MasterPurchase m
     INNER JOIN SlavePurchase s ON s.Purchase_No = m.Purchase_No AND s.BranchID = m.Branch_No AND s.CompID = m.Company_No
     LEFT OUTER JOIN Suppliers sp ON sp.Sup_ID = m.Supplier_No
@@ -4642,9 +4644,9 @@ CREATE PROCEDURE [dbo].[SP_PrintTotalPurchases]
 AS
 BEGIN
     SELECT m.Purchase_No, m.Sell_Date, m.SupplierInvoiceNumber, sp.Sup_Name, m.Purchase_type_No, m.PurchaseTypeID,
-           SUM(s.Qty * s.Unit_Price * (1 - ISNULL(s.Discount_Per, 0))) AS NetValue,
-           SUM(s.Qty * s.Unit_Price * (1 - ISNULL(s.Discount_Per, 0)) * ISNULL(s.Tax_Per, 0)) AS TaxValue,
-           SUM(s.Qty * s.Unit_Price * (1 - ISNULL(s.Discount_Per, 0)) * (1 + ISNULL(s.Tax_Per, 0))) AS TotalValue
+           SUM(s.Qty * s.Sell_Price * (1 - ISNULL(s.Discount_Per, 0))) AS NetValue,
+           SUM(s.Qty * s.Sell_Price * (1 - ISNULL(s.Discount_Per, 0)) * ISNULL(s.Tax_Per, 0)) AS TaxValue,
+           SUM(s.Qty * s.Sell_Price * (1 - ISNULL(s.Discount_Per, 0)) * (1 + ISNULL(s.Tax_Per, 0))) AS TotalValue
     FROM MasterPurchase m
     INNER JOIN SlavePurchase s ON s.Purchase_No = m.Purchase_No AND s.BranchID = m.Branch_No
     LEFT OUTER JOIN Suppliers sp ON sp.Sup_ID = m.Supplier_No
