@@ -89,7 +89,7 @@ Partial Public Class frm_Products
     ''' </summary>
     Private Sub Btn_TakePicture_Click(sender As Object, e As EventArgs) Handles Btn_TakePicture.Click
         CaptureType = 2
-        TakeFromCamera(IO.Directory.GetCurrentDirectory & "\GifImgs\TakeImage.bmp", "")
+        TakeFromCamera(IO.Path.Combine(IO.Directory.GetCurrentDirectory, "GifImgs", "TakeImage.bmp"), "")
     End Sub
 
     ''' <summary>
@@ -98,7 +98,7 @@ Partial Public Class frm_Products
     ''' </summary>
     Private Sub Btn_TakeClip_Click(sender As Object, e As EventArgs) Handles Btn_TakeClip.Click
         CaptureType = 3
-        TakeFromCamera(IO.Directory.GetCurrentDirectory & "\GifImgs\ItemImg.gif", IO.Directory.GetCurrentDirectory & "\GifImgs\ItemView.gif")
+        TakeFromCamera(IO.Path.Combine(IO.Directory.GetCurrentDirectory, "GifImgs", "ItemImg.gif"), IO.Path.Combine(IO.Directory.GetCurrentDirectory, "GifImgs", "ItemView.gif"))
     End Sub
 
     ''' <summary>

@@ -164,7 +164,7 @@ Partial Public Class frm_Products
 
                         Dim bmpResized As New Bitmap(110, 110)
                         bmpResized = New Bitmap(Image.FromFile(Btn_SelectLogo.Tag), 110, 110)
-                        bmpResized.Save(mypath.FullName & "\Images\Products\items\" & txtLogoPath.Text)
+                        bmpResized.Save(Path.Combine(mypath.FullName, "Images", "Products", "items", txtLogoPath.Text))
                     Else
                         System.IO.File.Copy(Btn_SelectLogo.Tag, mypath.FullName & "\Images\Products\items\" & txtLogoPath.Text, True)
                     End If
@@ -173,7 +173,7 @@ Partial Public Class frm_Products
                     If Not Btn_SelectLogo.Tag.Contains(".gif") Then
                         Dim bmpResized As New Bitmap(110, 110)
                         bmpResized = New Bitmap(Image.FromFile(Btn_SelectLogo.Tag), 110, 110)
-                        bmpResized.Save(mypath.FullName & "\Images\Products\items\" & txtLogoPath.Text)
+                        bmpResized.Save(Path.Combine(mypath.FullName, "Images", "Products", "items", txtLogoPath.Text))
 
                     Else
                         System.IO.File.Copy(Btn_SelectLogo.Tag, mypath.FullName & "\Images\Products\items\" & txtLogoPath.Text, True)
@@ -216,7 +216,7 @@ Partial Public Class frm_Products
                     If Not btn_DisplayScreen.Tag.Contains(".gif") Then
                         Dim bmpResized As New Bitmap(Picture.Width, Picture.Height)
                         bmpResized = New Bitmap(Image.FromFile(btn_DisplayScreen.Tag), Picture.Width, Picture.Height)
-                        bmpResized.Save(mypath.FullName & "\Images\Products\views\" & txtDisplayScreenPathcc.Text)
+                        bmpResized.Save(Path.Combine(mypath.FullName, "Images", "Products", "views", txtDisplayScreenPathcc.Text))
                     Else
                         System.IO.File.Copy(btn_DisplayScreen.Tag, mypath.FullName & "\Images\Products\views\" & txtDisplayScreenPathcc.Text, True)
 
@@ -229,7 +229,7 @@ Partial Public Class frm_Products
                 If Not btn_DisplayScreen.Tag.Contains(".gif") Then
                     Dim bmpResized As New Bitmap(Picture.Width, Picture.Height)
                     bmpResized = New Bitmap(Image.FromFile(btn_DisplayScreen.Tag), Picture.Width, Picture.Height)
-                    bmpResized.Save(mypath.FullName & "\Images\Products\views\" & txtDisplayScreenPathcc.Text)
+                    bmpResized.Save(Path.Combine(mypath.FullName, "Images", "Products", "views", txtDisplayScreenPathcc.Text))
                 Else
                     System.IO.File.Copy(btn_DisplayScreen.Tag, mypath.FullName & "\Images\Products\views\" & txtDisplayScreenPathcc.Text, True)
                 End If

@@ -323,7 +323,7 @@ Partial Public Class frm_Products
     ''' A DirectoryInfo caches Exists and the attributes from its first read. Call Refresh after the
     ''' folder is created or removed, or it reports the old state.
     ''' </summary>
-    Private mypath As System.IO.DirectoryInfo
+    Private mypath As New System.IO.DirectoryInfo(System.IO.Path.Combine(Environment.CurrentDirectory, ".."))
 
     Private withoutMsg As Boolean
     Private TextToBePrinted As String
