@@ -78,6 +78,7 @@ Public Class QuaneTecProductsTests
     <Fact>
     Public Sub QuantityIsSetAgainFromStartPurchasesAndSales()
         db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_Start_Qty, P_Current_Qnty, CompID, BranchID) VALUES ('7040001', '7040001', 'Salt', 'Salt', 5, 40, 1, 1)")
+        db.Scalar("INSERT INTO MasterPurchase (Purchase_No, Purchase_Status_No, Company_No, Branch_No) VALUES (704, 1, 1, 1)")
         db.Scalar("INSERT INTO SlavePurchase (Purchase_No, Item_Barcode, Qty, CompID, BranchID) VALUES (704, '7040001', 3, 1, 1)")
         db.Scalar("INSERT INTO SlaveInv (Inv_No, Item_Barcode, Qty, CompID, BranchNo) VALUES (704, '7040001', 2, 1, 1)")
         OnSta(Sub()

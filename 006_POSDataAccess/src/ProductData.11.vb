@@ -40,10 +40,15 @@ Partial Public Class ProductData
         Return ds
     End Function
 
-    ''' <summary>The quantity of the product bought.</summary>
+    ''' <summary>
+    ''' The quantity of the product that its purchase vouchers moved, each as its save moves the stock: purchases,
+    ''' receipts and orders (1, 4, 6, 7) add the quantity and bonus, issues and returns (3, 5) take them out.
+    ''' </summary>
     Public Shared Function QtyNew2(ByVal Pid As Integer) As DataSet
         Dim ds As New DataSet
-        ds.Tables.Add(Fill("SELECT ISNULL(SUM(SlavePurchase.Qty), 0) AS QtyIn FROM SlavePurchase INNER JOIN Products ON Products.P_Barcode = SlavePurchase.Item_Barcode WHERE Products.P_ID = @Pid", "@Pid", Pid))
+        ds.Tables.Add(Fill("SELECT ISNULL(SUM(CASE WHEN MasterPurchase.Purchase_Status_No IN (1, 4, 6, 7) THEN 1 WHEN MasterPurchase.Purchase_Status_No IN (3, 5) THEN -1 ELSE 0 END * (SlavePurchase.Qty + ISNULL(SlavePurchase.Bouns, 0))), 0) AS QtyIn " &
+                           "FROM SlavePurchase INNER JOIN MasterPurchase ON MasterPurchase.Purchase_No = SlavePurchase.Purchase_No AND MasterPurchase.Company_No = SlavePurchase.CompID AND MasterPurchase.Branch_No = SlavePurchase.BranchID " &
+                           "INNER JOIN Products ON Products.P_Barcode = SlavePurchase.Item_Barcode WHERE Products.P_ID = @Pid", "@Pid", Pid))
         Return ds
     End Function
 
