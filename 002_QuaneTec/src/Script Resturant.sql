@@ -1071,7 +1071,7 @@ CREATE TABLE [dbo].[MultiStoreQuantity] (
     [lastcost] float NULL DEFAULT 0,
     [LowerCost] float NULL DEFAULT 0,
     [P_Cost] float NULL DEFAULT 0,
-    [P_Current_Qnty] int NULL DEFAULT 0,
+    [P_Current_Qnty] float NULL DEFAULT 0,
     [ProductNo] nvarchar(255) NULL,
     [StoreNo] int NULL DEFAULT 0
 );
@@ -1302,7 +1302,7 @@ CREATE TABLE [dbo].[Products] (
     [P_Price3] float NULL DEFAULT 0,
     [P_Services] float NULL DEFAULT 0,
     [P_Discount] float NULL DEFAULT 0,
-    [P_Current_Qnty] int NULL DEFAULT 0,
+    [P_Current_Qnty] float NULL DEFAULT 0,
     [P_Min_Qnty] int NULL DEFAULT 0,
     [P_Max_Qnty] int NULL DEFAULT 0,
     [P_Notes] nvarchar(255) NULL,
@@ -1552,6 +1552,23 @@ GO
 -- Branch 1's accounts: the supplier card reads its Suppliers account (SupplierNewData.GetSuppAccSetting),
 -- the accounting screen (AccountSetting) sets them.
 INSERT INTO SettingAccount (BranchNo) VALUES (1);
+GO
+-- The accounts and voucher types that the accounting screen lists (AccountDataAccess.GetAllSettingAccount):
+-- one of each type that it asks for. Voucher type 4 stays free: the cheque payment posting uses it
+-- (ValroNex Transaction.TransVoucher, which posts a cash payment as type 3).
+INSERT INTO Acc_AccountDetail (AccountDetailID, AccountDetailNameAr, AccountDetailNameEn, CompanyID, BranchID) VALUES
+    (N'1101', N'الصندوق', N'Cash', 1, 1), (N'1102', N'البطاقات', N'Cards', 1, 1), (N'1201', N'العملاء', N'Customers', 1, 1),
+    (N'2101', N'الموردون', N'Suppliers', 1, 1), (N'2201', N'الضريبة', N'Tax', 1, 1), (N'4101', N'المبيعات', N'Sales', 1, 1),
+    (N'4102', N'مرتجع المبيعات', N'Sales returns', 1, 1), (N'4103', N'الخصم', N'Discount', 1, 1), (N'4104', N'الخدمات', N'Services', 1, 1),
+    (N'5101', N'المشتريات', N'Purchases', 1, 1), (N'5102', N'مرتجع المشتريات', N'Purchase returns', 1, 1);
+INSERT INTO Acc_Gen_SettingAccount (ID, accountNo, TypeAccount, CompanyID, BranchID) VALUES
+    (1, N'1101', 3, 1, 1), (2, N'4101', 2, 1, 1), (3, N'5101', 17, 1, 1), (4, N'2201', 6, 1, 1), (5, N'4102', 7, 1, 1), (6, N'1201', 8, 1, 1),
+    (7, N'2101', 9, 1, 1), (8, N'5102', 10, 1, 1), (9, N'4103', 14, 1, 1), (10, N'4104', 15, 1, 1), (11, N'1102', 16, 1, 1);
+INSERT INTO Acc_VoutcherType (VoutcherTypeID, VoutcherTypeNameAr, VoutcherTypeNameEn, CompanyID, BranchID) VALUES
+    (2, N'سند قبض', N'Receipt voucher', 1, 1), (3, N'سند صرف', N'Payment voucher', 1, 1), (5, N'فاتورة مبيعات', N'Sales invoice', 1, 1),
+    (6, N'مردود مشتريات', N'Purchase return', 1, 1), (7, N'فاتورة مشتريات', N'Purchase invoice', 1, 1), (8, N'مردود مبيعات', N'Sales return', 1, 1);
+INSERT INTO Acc_Gen_SettingVoucher (ID, VoucherNo, TypeVoucher, CompanyID, BranchID) VALUES
+    (1, N'2', 2, 1, 1), (2, N'3', 3, 1, 1), (3, N'8', 4, 1, 1), (4, N'5', 5, 1, 1), (5, N'6', 6, 1, 1), (6, N'7', 7, 1, 1);
 GO
 CREATE TABLE [dbo].[SettingsProgram] (
     [PointNumber] int NULL DEFAULT 0,
@@ -2731,8 +2748,18 @@ INSERT INTO Company_Informations (Comp_ID, Comp_AName, Comp_EName, Tax_Number, C
 -- shows its code beside the totals. Setting 240 is the font size of the sales screen's customer list.
 UPDATE SettingsProgram SET Status = N'1' WHERE ID = 195;
 UPDATE SettingsProgram SET Status = N'12' WHERE ID = 240;
--- Settings 259 and 260 are the font sizes of the sales screen's item buttons and their price labels.
-UPDATE SettingsProgram SET Status = N'10' WHERE ID IN (259, 260);
+-- Settings 258 to 260 are the colours tab's scroll bars (HScrollBar1 to 3, saved as 258 to 260 and
+-- read back as arrSetting(257) to (259)): the item buttons' image size (50 to 110), and the font
+-- sizes of the sales screen's item buttons and their price labels (6 to 30), at the bars' own values.
+UPDATE SettingsProgram SET Status = N'50' WHERE ID = 258;
+UPDATE SettingsProgram SET Status = N'10' WHERE ID = 259;
+UPDATE SettingsProgram SET Status = N'20' WHERE ID = 260;
+-- Setting 242 (arrSetting(241)) is BlackStart, the wait tab's start number of its orders (1000 or
+-- more); the login deletes held orders and tables from it up when it finds no internet.
+UPDATE SettingsProgram SET Status = N'1000' WHERE ID = 242;
+-- Setting 57 (arrSetting(56)) is the cash printer, one of the installed printers that the General
+-- tab lists: POS, the till's printer queue.
+UPDATE SettingsProgram SET Status = N'POS' WHERE ID = 57;
 -- Settings 58 to 82 and 94 are the sales screen's colours (ARGB as text, read by fillFromColors):
 -- white panels and rows, black text, navy selected rows with white text.
 UPDATE SettingsProgram SET Status = N'-1' WHERE ID BETWEEN 58 AND 82;
