@@ -164,7 +164,7 @@ Public Class SchemaTests
         db.Scalar("INSERT INTO MasterPurchase (Purchase_No, Supplier_No, Company_No, Branch_No, Sell_Date, Paid_Value) VALUES (91, 90, 1, 1, GETDATE(), 46)")
         Using cn As New SqlConnection(SharedModule.ConStr(False))
             cn.Open()
-            Assert.True(PurchaseDataAccess.AddNew_SalvePurchase(91, "80", "Tea", 1, 2, 20, 0, 2, 0, 0.15, False, 5, 1, cn, "", 0, 1, 1))
+            Assert.True(PurchaseDataAccess.AddNew_SalvePurchase(91, "80", "Tea", 1, 1, 20, 0, 2, 0, 0.15, False, 2, 1, cn, "", 0, 1, 1))
         End Using
         Dim printed As DataTable = PurchaseDataAccess.PrintPurchases(91, 1, 1)
         Assert.Equal("Supplier 90", printed.Rows(0)("Sup_Name"))
