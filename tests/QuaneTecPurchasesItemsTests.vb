@@ -126,6 +126,10 @@ Public Class QuaneTecPurchasesItemsTests
               End Sub)
         Assert.Equal("3203001.gif", db.Scalar("SELECT P_ImagePath FROM Products WHERE P_Barcode = '3203001'"))
         Assert.NotNull(shown)
+        ' The card keeps its images one level above the working folder.
+        For Each saved In Directory.GetFiles(Path.Combine(db.Folder, "..", "Images", "Products"), "3203001.*", SearchOption.AllDirectories)
+            File.Delete(saved)
+        Next
     End Sub
 
     ' Quantities by purchases after a purchase, a return and an order leave the stock that their
