@@ -623,10 +623,12 @@ CREATE TABLE [dbo].[CustomersGroups] (
     [ZIP_ID] int NULL DEFAULT 0
 );
 GO
--- In the order of its insert: FillCustomerGroupStatusCombos takes the key from column 0 and the text from 1.
+-- In the order of its insert: FillCustomerGroupStatusCombos takes the key from column 0 and the text
+-- from 1, or from 2 (the English name) in the English interface.
 CREATE TABLE [dbo].[CustomersGroups_Status] (
     [CustGrp_Status_ID] int NULL DEFAULT 0,
     [CustGrp_Status_Desc] nvarchar(255) NULL,
+    [CustGrp_Status_EDesc] nvarchar(255) NULL,
     [CompID] int NULL DEFAULT 0,
     [BranchID] int NULL DEFAULT 0
 );
@@ -833,7 +835,8 @@ CREATE TABLE [dbo].[MainCategories] (
     [Cat_ADesc] nvarchar(255) NULL,
     [Cat_EDesc] nvarchar(255) NULL,
     [BranchID] int NULL DEFAULT 0,
-    [CompID] int NULL DEFAULT 0
+    [CompID] int NULL DEFAULT 0,
+    [lastcost] float NULL DEFAULT 0
 );
 GO
 CREATE TABLE [dbo].[Maintanace] (
@@ -2757,6 +2760,9 @@ UPDATE SettingsProgram SET Status = N'20' WHERE ID = 260;
 -- Setting 242 (arrSetting(241)) is BlackStart, the wait tab's start number of its orders (1000 or
 -- more); the login deletes held orders and tables from it up when it finds no internet.
 UPDATE SettingsProgram SET Status = N'1000' WHERE ID = 242;
+-- Settings 101 and 222 (arrSetting(100) and (221)) are the backup files' paths, which the backup tab
+-- sets; empty is none.
+UPDATE SettingsProgram SET Status = N'' WHERE ID IN (101, 222);
 -- Setting 57 (arrSetting(56)) is the cash printer, one of the installed printers that the General
 -- tab lists: POS, the till's printer queue.
 UPDATE SettingsProgram SET Status = N'POS' WHERE ID = 57;
@@ -2818,7 +2824,7 @@ INSERT INTO Customers (Cust_ID, Cust_Name, Cust_Grp_No, Cust_Status_No, CompID, 
 INSERT INTO Customers (Cust_ID, Cust_Name, Cust_Grp_No, Cust_Status_No, CompID, BranchID, Register_Date) VALUES
  (2, N'offer', 1, 1, 1, 1, GETDATE()), (1000000, N'EBT customer', 1, 1, 1, 1, GETDATE()), (10000001, N'Visa customer', 1, 1, 1, 1, GETDATE());
 INSERT INTO CustomersGroups (Cust_Group_ID, Cust_Group_Name, Cust_Group_NameEng, Cust_Group_Status, Cust_Group_Discount, CompID, BranchID) VALUES (1, N'عام', N'General', 1, 0, 1, 1);
-INSERT INTO CustomersGroups_Status (CustGrp_Status_ID, CustGrp_Status_Desc, CompID, BranchID) VALUES (1, N'Active', 1, 1), (2, N'Inactive', 1, 1);
+INSERT INTO CustomersGroups_Status (CustGrp_Status_ID, CustGrp_Status_Desc, CustGrp_Status_EDesc, CompID, BranchID) VALUES (1, N'Active', N'Active', 1, 1), (2, N'Inactive', N'Inactive', 1, 1);
 INSERT INTO Stores (Store_ID, Store_AName, Store_EName, SalesStore, PurchasesStore, BranchNo, BranchID, CompID) VALUES (1, N'المخزن الرئيسي', N'Main store', 1, 1, 1, 1, 1);
 INSERT INTO Units (Unit_ID, Unit_ADesc, Unit_EDesc) VALUES (1, N'حبة', N'Piece');
 INSERT INTO Tax (Tax_ID, TaxARDesc, TAXEnDesc, Tax_Value, NORSANIAActive) VALUES (1, N'بدون ضريبة', N'No tax', 0, 1);
@@ -3165,7 +3171,7 @@ CREATE PROCEDURE [dbo].[SP_GetLastSrl_Bank]
     @BankID int OUTPUT
 AS
 BEGIN
-    SELECT @BankID = ISNULL(MAX(Bank_ID), 0) + 1 FROM [Banks];
+    SELECT @BankID = ISNULL(MAX(Bank_ID), 0) FROM [Banks];
     SELECT @BankID;
 END
 
@@ -3230,7 +3236,7 @@ CREATE PROCEDURE [dbo].[SP_GetLastSrl_BankBranch]
     @BankBranchID int OUTPUT
 AS
 BEGIN
-    SELECT @BankBranchID = ISNULL(MAX(Bank_Branch_ID), 0) + 1 FROM [BankBranches];
+    SELECT @BankBranchID = ISNULL(MAX(Bank_Branch_ID), 0) FROM [BankBranches];
     SELECT @BankBranchID;
 END
 
@@ -3309,7 +3315,7 @@ CREATE PROCEDURE [dbo].[SP_GetLastSrl_Cities]
     @BranchID int = NULL
 AS
 BEGIN
-    SELECT @CitiesID = ISNULL(MAX(ID), 0) + 1 FROM [Tbl_Cities] WHERE CompID = @CompID AND BranchID = @BranchID;
+    SELECT @CitiesID = ISNULL(MAX(ID), 0) FROM [Tbl_Cities] WHERE CompID = @CompID AND BranchID = @BranchID;
     SELECT @CitiesID;
 END
 
@@ -3461,7 +3467,7 @@ CREATE PROCEDURE [dbo].[SP_GetLastSrl_ContractGroup]
     @CustGroupID int OUTPUT
 AS
 BEGIN
-    SELECT @CustGroupID = ISNULL(MAX(Cust_Group_ID), 0) + 1 FROM [ContractGroups];
+    SELECT @CustGroupID = ISNULL(MAX(Cust_Group_ID), 0) FROM [ContractGroups];
     SELECT @CustGroupID;
 END
 
@@ -3546,7 +3552,7 @@ CREATE PROCEDURE [dbo].[SP_GetLastSrl_CustomerGroup]
     @BranchID int = NULL
 AS
 BEGIN
-    SELECT @CustGroupID = ISNULL(MAX(Cust_Group_ID), 0) + 1 FROM [CustomersGroups] WHERE CompID = @CompID AND BranchID = @BranchID;
+    SELECT @CustGroupID = ISNULL(MAX(Cust_Group_ID), 0) FROM [CustomersGroups] WHERE CompID = @CompID AND BranchID = @BranchID;
     SELECT @CustGroupID;
 END
 
@@ -3973,10 +3979,11 @@ AS
 BEGIN
     DELETE FROM Branchs WHERE CompID = 1 AND BranchNo = 1;
     -- No server password is known at install: Pass is empty text, which the login decrypts once
-    -- the company has more than one branch.
+    -- the company has more than one branch. The wizard passes the database's name as @CompNote;
+    -- the branch note is that name too (the company step takes it as the database to back up).
     INSERT INTO Branchs (BranchNo, CompID, BranchNameAr, BranchNameEn, BranchNote, CompNote, DBName, IPAdress, Pass, LocalBranch,
                          BranchType, SalesStore, PurchasesStore, AdmainPoint, AlterNativePoint, IsConnected)
-    VALUES (1, 1, @ComputerName, @ComputerName, N'1', @CompNote, @DBName, @IPAdress, N'', 1, 1, 1, 1, 1, 1, 0);
+    VALUES (1, 1, @ComputerName, @ComputerName, @CompNote, @CompNote, @DBName, @IPAdress, N'', 1, 1, 1, 1, 1, 1, 0);
 END
 GO
 -- Customers (CustomerData): RETURN 0 saved, -1 the name is already used.
@@ -4035,7 +4042,7 @@ GO
 CREATE PROCEDURE [dbo].[SP_GetLastSrl_Customer] @CustID int = NULL OUTPUT, @CompID int = NULL, @BranchID int = NULL
 AS
 BEGIN
-    SELECT @CustID = ISNULL(MAX(Cust_ID), 0) + 1 FROM Customers WHERE CompID = @CompID AND BranchID = @BranchID;
+    SELECT @CustID = ISNULL(MAX(Cust_ID), 0) FROM Customers WHERE CompID = @CompID AND BranchID = @BranchID;
     SELECT @CustID;
 END
 GO
@@ -4377,7 +4384,7 @@ GO
 CREATE PROCEDURE [dbo].[SP_GetLastSrl_Company] @CompNo int = NULL OUTPUT
 AS
 BEGIN
-    SELECT @CompNo = ISNULL(MAX(Comp_ID), 0) + 1 FROM Company_Informations;
+    SELECT @CompNo = ISNULL(MAX(Comp_ID), 0) FROM Company_Informations;
     SELECT @CompNo;
 END
 GO
@@ -4398,14 +4405,15 @@ BEGIN
     RETURN 0;
 END
 GO
--- Billiard tables (clsBilliardsTables): RETURN 1 saved, -1 the name or number is already used.
+-- Billiard tables (clsBilliardsTables): RETURN 1 saved, -1 the number is already used (the tables
+-- card adds several tables of one name, numbered one after the other).
 CREATE PROCEDURE [dbo].[SP_AddNew_TableBilliard]
     @R_Name nvarchar(255) = NULL, @GroupBarcode nvarchar(255) = NULL, @R_ImageTable nvarchar(255) = NULL, @R_IsAvailable bit = NULL,
     @R_IsUsed bit = NULL, @R_RoomID int = NULL, @R_IsPerHour bit = NULL, @R_IsConnectedToPort bit = NULL,
     @R_CodeOpenTable nvarchar(255) = NULL, @R_CodeCloseTable nvarchar(255) = NULL, @R_TableNumber int = NULL
 AS
 BEGIN
-    IF EXISTS (SELECT 1 FROM TableReservation WHERE R_Name = @R_Name OR R_TableNumber = CAST(@R_TableNumber AS nvarchar(50)))
+    IF EXISTS (SELECT 1 FROM TableReservation WHERE R_TableNumber = CAST(@R_TableNumber AS nvarchar(50)))
         RETURN -1;
     INSERT INTO TableReservation (R_ID, R_Name, R_TableBarcode, R_ImagePath, R_IsAvailable, R_IsUsed, R_RoomID, R_IsPerHour,
         R_IsConnectedToPort, R_CodeOpenTable, R_CodeCloseTable, R_TableNumber)
@@ -4629,21 +4637,23 @@ BEGIN
                    AND (@BranchNo = -1 OR v.BranchID = @BranchNo)), 0) AS OpeningBalance;
 END
 GO
--- Supplier statement: purchases (credit) and payment vouchers (debit); second result the opening balance.
+-- Supplier statement: purchases (credit), their returns and payment vouchers (debit), whole days from the first date
+-- to the last (vouchers keep their time); purchase orders and store vouchers are no debt. Second result the opening balance.
 CREATE PROCEDURE [dbo].[SP_SupplierStatmentOfAccount] @Supplier_No int = NULL, @BranchID int = NULL, @FromDate datetime = NULL, @ToDate datetime = NULL
 AS
 BEGIN
-    SELECT 1 AS vType, m.Purchase_No AS DocNo, m.Sell_Date AS DocDate, m.SupplierInvoiceNumber AS Statment, CAST(0 AS float) AS Debit, m.Paid_Value AS Credit
+    SELECT 1 AS vType, m.Purchase_No AS DocNo, m.Sell_Date AS DocDate, m.SupplierInvoiceNumber AS Statment,
+           CASE WHEN m.Purchase_Status_No = 5 THEN m.Paid_Value ELSE 0 END AS Debit, CASE WHEN m.Purchase_Status_No = 5 THEN 0 ELSE m.Paid_Value END AS Credit
     FROM MasterPurchase m
-    WHERE m.Supplier_No = @Supplier_No AND m.Sell_Date BETWEEN @FromDate AND @ToDate AND (@BranchID IS NULL OR @BranchID = -1 OR m.Branch_No = @BranchID)
+    WHERE m.Supplier_No = @Supplier_No AND m.Purchase_Status_No IN (1, 5) AND m.Sell_Date BETWEEN CAST(@FromDate AS date) AND CAST(@ToDate AS date) AND (@BranchID IS NULL OR @BranchID = -1 OR m.Branch_No = @BranchID)
     UNION ALL
     SELECT 2, v.Pymnt_Vouch_ID, v.Pymnt_Vouch_Date, v.Statment, v.Pymnt_Vouch_Val, CAST(0 AS float)
     FROM Payment_Vouchers v
-    WHERE v.Paid_To = @Supplier_No AND v.Pymnt_Vouch_Date BETWEEN @FromDate AND @ToDate AND (@BranchID IS NULL OR @BranchID = -1 OR v.BranchID = @BranchID)
+    WHERE v.Paid_To = @Supplier_No AND CAST(v.Pymnt_Vouch_Date AS date) BETWEEN CAST(@FromDate AS date) AND CAST(@ToDate AS date) AND (@BranchID IS NULL OR @BranchID = -1 OR v.BranchID = @BranchID)
     ORDER BY DocDate, vType;
-    SELECT ISNULL((SELECT SUM(m.Paid_Value) FROM MasterPurchase m WHERE m.Supplier_No = @Supplier_No AND m.Sell_Date < @FromDate
+    SELECT ISNULL((SELECT SUM(CASE WHEN m.Purchase_Status_No = 5 THEN -m.Paid_Value ELSE m.Paid_Value END) FROM MasterPurchase m WHERE m.Supplier_No = @Supplier_No AND m.Purchase_Status_No IN (1, 5) AND m.Sell_Date < CAST(@FromDate AS date)
                    AND (@BranchID IS NULL OR @BranchID = -1 OR m.Branch_No = @BranchID)), 0)
-         - ISNULL((SELECT SUM(v.Pymnt_Vouch_Val) FROM Payment_Vouchers v WHERE v.Paid_To = @Supplier_No AND v.Pymnt_Vouch_Date < @FromDate
+         - ISNULL((SELECT SUM(v.Pymnt_Vouch_Val) FROM Payment_Vouchers v WHERE v.Paid_To = @Supplier_No AND v.Pymnt_Vouch_Date < CAST(@FromDate AS date)
                    AND (@BranchID IS NULL OR @BranchID = -1 OR v.BranchID = @BranchID)), 0) AS OpeningBalance;
 END
 GO
@@ -4652,9 +4662,9 @@ CREATE PROCEDURE [dbo].[SP_PrintPurchases] @CompID int = NULL, @BranchID int = N
 AS
 BEGIN
     SELECT m.Purchase_No, m.Sell_Date, m.Sell_Time, m.SupplierInvoiceNumber, m.Note, m.Paid_Value, sp.Sup_Name, sp.Sup_TaxNumber,
-           s.IndexRow, s.Item_Barcode, s.Products_Desc, s.Qty, s.Unit_Price, s.Discount_Per, s.Tax_Per, s.Bouns, s.ExpiryDate,
-           s.Qty * s.Unit_Price * (1 - ISNULL(s.Discount_Per, 0)) AS NetValue,
-           s.Qty * s.Unit_Price * (1 - ISNULL(s.Discount_Per, 0)) * (1 + ISNULL(s.Tax_Per, 0)) AS TotalValue
+           s.IndexRow, s.Item_Barcode, s.Products_Desc, s.Qty, s.Sell_Price AS Unit_Price, s.Discount_Per, s.Tax_Per, s.Bouns, s.ExpiryDate,
+           s.Qty * s.Sell_Price * (1 - ISNULL(s.Discount_Per, 0)) AS NetValue,
+           s.Qty * s.Sell_Price * (1 - ISNULL(s.Discount_Per, 0)) * (1 + ISNULL(s.Tax_Per, 0)) AS TotalValue
     FROM MasterPurchase m
     INNER JOIN SlavePurchase s ON s.Purchase_No = m.Purchase_No AND s.BranchID = m.Branch_No AND s.CompID = m.Company_No
     LEFT OUTER JOIN Suppliers sp ON sp.Sup_ID = m.Supplier_No
@@ -4669,9 +4679,9 @@ CREATE PROCEDURE [dbo].[SP_PrintTotalPurchases]
 AS
 BEGIN
     SELECT m.Purchase_No, m.Sell_Date, m.SupplierInvoiceNumber, sp.Sup_Name, m.Purchase_type_No, m.PurchaseTypeID,
-           SUM(s.Qty * s.Unit_Price * (1 - ISNULL(s.Discount_Per, 0))) AS NetValue,
-           SUM(s.Qty * s.Unit_Price * (1 - ISNULL(s.Discount_Per, 0)) * ISNULL(s.Tax_Per, 0)) AS TaxValue,
-           SUM(s.Qty * s.Unit_Price * (1 - ISNULL(s.Discount_Per, 0)) * (1 + ISNULL(s.Tax_Per, 0))) AS TotalValue
+           SUM(s.Qty * s.Sell_Price * (1 - ISNULL(s.Discount_Per, 0))) AS NetValue,
+           SUM(s.Qty * s.Sell_Price * (1 - ISNULL(s.Discount_Per, 0)) * ISNULL(s.Tax_Per, 0)) AS TaxValue,
+           SUM(s.Qty * s.Sell_Price * (1 - ISNULL(s.Discount_Per, 0)) * (1 + ISNULL(s.Tax_Per, 0))) AS TotalValue
     FROM MasterPurchase m
     INNER JOIN SlavePurchase s ON s.Purchase_No = m.Purchase_No AND s.BranchID = m.Branch_No
     LEFT OUTER JOIN Suppliers sp ON sp.Sup_ID = m.Supplier_No

@@ -74,9 +74,9 @@ Public Class frm_CustomerGroup
         txtCustGNo.Enabled = True
         txtCustGNo.Focus()
         ' Setting Text fires txtCustGNo_TextChanged, which loads any group stored under this
-        ' number; the lines below then reset discount, status and the flag for a new entry. Val
-        ' yields 0 when the returned serial is not numeric.
-        txtCustGNo.Text = Val(CustomerGroup.GetLastSrl_CustomerGroup(CompID, cmbBranches.SelectedValue))
+        ' number; the lines below then reset discount, status and the flag for a new entry. The
+        ' new number is the last serial plus one.
+        txtCustGNo.Text = Val(CustomerGroup.GetLastSrl_CustomerGroup(CompID, cmbBranches.SelectedValue)) + 1
         txtCustGNo.SelectAll()
         txtGroupDiscount.Text = 0
         cmbCustGstatus.SelectedIndex = 0
@@ -330,7 +330,7 @@ Public Class frm_CustomerGroup
         Dim ds As DataSet = CustomerGroup.GetCustomerGroup_ByID(Val(txtCustGNo.Text), CompID, cmbBranches.SelectedValue)
         If ds.Tables(0).Rows.Count > 0 Then
             txtCustGName.Text = ds.Tables(0).Rows(0)(1).ToString
-            cmbCustGstatus.SelectedValue = ds.Tables(0).Rows(0)(2).ToString
+            cmbCustGstatus.SelectedValue = ds.Tables(0).Rows(0)(2)
             txtGroupDiscount.Text = ds.Tables(0).Rows(0)(3).ToString
             txtCustGNameEng.Text = ds.Tables(0).Rows(0)(4).ToString
             ' A NULL IsSyriaCust column counts as unchecked; otherwise the stored text is
