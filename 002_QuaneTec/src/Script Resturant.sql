@@ -1771,7 +1771,7 @@ CREATE TABLE [dbo].[SlaveTable] (
     [QtyInHold] int NULL DEFAULT 0,
     [Sell_Price] float NULL DEFAULT 0,
     [Sell_Time] datetime NULL,
-    [serial] nvarchar(255) NULL,
+    [serial] bit NULL DEFAULT 0,
     [Service_Per] float NULL DEFAULT 0,
     [Sub_Cat_ID] int NULL DEFAULT 0,
     [Table_No] int NULL DEFAULT 0,

@@ -404,6 +404,7 @@ Partial Public Class frmFrontOffice
         If PreSalesInvoice.InsertDataFromSlaveTableToPreInvoice(Hold_Table.Get_SlaveTableByHoldNo(HoldNumber)) Then
             PrintCrystalReport.PrintOrder_PriceWithoutTDSPre(LetterInTheHold, HoldNumber, CompanyIncludeTax, ifCustumerIsTaxFree, 0)
             PreSalesInvoice.DeleteProformaMastaer()
+            PreSalesInvoice.DeleteProformaSales()
         End If
     End Sub
 

@@ -19,7 +19,7 @@ Partial Public Class PrintCrystalReport
     ''' captions and sends the report to the configured printer. Any error is shown in a message box
     ''' and is not rethrown, so the caller cannot tell that printing failed.
     ''' </summary>
-    Public Shared Sub PrintOrder_PriceWithoutTDS_Print(ByVal OrderNo As Boolean, ByVal isTable As Boolean, ByVal InvoiceID As Integer, ByVal point_No As Integer, ByVal SellTimeAndDate As String, ByVal CompanyIncludeTax As Boolean)
+    Public Shared Sub PrintOrder_PriceWithoutTDS_Print(ByVal OrderNo As Boolean, ByVal isTable As Boolean, ByVal InvoiceID As Integer, ByVal point_No As Integer, ByVal SellTimeAndDate As String, ByVal CompanyIncludeTax As Boolean, Optional ByVal Proforma As Boolean = False, Optional ByVal CustomerTaxFree As Boolean = False)
         Try
 
             Dim _orderNumber As Integer = 0
@@ -36,9 +36,10 @@ Partial Public Class PrintCrystalReport
 
             Else
                 ' For table orders the incoming InvoiceID is printed as the number, and the
-                ' receipt data is loaded for the invoice returned by GetMaxInvoice.
+                ' receipt data is loaded for the invoice returned by GetMaxInvoice; a proforma's
+                ' is the table's own pending invoice, numbered as the table.
                 _orderNumber = InvoiceID
-                InvoiceID = PrintCrystalReportDataAcces.GetMaxInvoice(r_CompID, r_BranchID)
+                If Not Proforma Then InvoiceID = PrintCrystalReportDataAcces.GetMaxInvoice(r_CompID, r_BranchID)
 
             End If
 
@@ -49,7 +50,7 @@ Partial Public Class PrintCrystalReport
             Dim table As New DataTable
             ' Every later check reads row 0, so this table must have at least one row. An empty
             ' table ends in the outer message box and nothing is printed.
-            table = SalesReportMaker.GetAllInformationAboutTax(CompanyIncludeTax, InvoiceID, "-1", "-1", ":", ":", point_No)
+            table = If(Proforma, SalesReportMaker.PreGetAllInformationAboutTax(CompanyIncludeTax, CustomerTaxFree, InvoiceID), SalesReportMaker.GetAllInformationAboutTax(CompanyIncludeTax, InvoiceID, "-1", "-1", ":", ":", point_No))
             Dim myreport As New ReportDocument
 
             Dim InvoicePriceWithOutTDSReort As New InvoicePriceWithOutTDS

@@ -179,7 +179,7 @@ Partial Public Class PrintCrystalReport
     ''' </summary>
     Public Shared Sub PrintOrder_PriceWithoutTDSPre(LetterInTheHoldBuissnes As Object, nTableNumber As Object, CompanyIncludeTax As Object, CustomerTaxFree As Object, Optional TypePrice As Object = 0)
         If nTableNumber <> -1 Then
-            PrintOrder_PriceWithoutTDS_Print(True, True, nTableNumber, POSDataAccess.SharedModule.PointNumber, "", CompanyIncludeTax)
+            PrintOrder_PriceWithoutTDS_Print(True, True, nTableNumber, POSDataAccess.SharedModule.PointNumber, "", CompanyIncludeTax, True, CustomerTaxFree)
         Else
         End If
     End Sub
