@@ -64,8 +64,8 @@ Partial Public Class frmPayment2
             Txt_payment.Text = Txt_payment.Tag
             _ret = False
             Txt_payment.Select()
-        ElseIf Not IsNumeric(Val(Txt_payment.Text)) Or Txt_payment.Text = "" Or Txt_payment.Text = "0" Then
-            ' An empty entry or exactly "0" is refused and reset to the amount still owed.
+        ElseIf Not IsNumeric(Txt_payment.Text) Or Txt_payment.Text = "" Or Txt_payment.Text = "0" Then
+            ' An entry that is no number, empty or exactly "0" is refused and reset to the amount still owed.
             Dim Tmsg As New frm_Msg("Enter a valid value", False, 0)
             Tmsg.ShowDialog()
             Tmsg.Dispose()
