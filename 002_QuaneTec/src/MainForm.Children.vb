@@ -23,4 +23,12 @@ Partial Public Class MainForm
             btn.Visible = False
         Next
     End Sub
+
+    ''' <summary>
+    ''' The main buttons lie over the child windows' area: while a child is active they stay hidden,
+    ''' even after VisibleBtn has brought them back on another child's close.
+    ''' </summary>
+    Private Sub MainForm_MdiChildActivate(sender As Object, e As EventArgs) Handles Me.MdiChildActivate
+        If ActiveMdiChild IsNot Nothing Then UnVisibleBtn()
+    End Sub
 End Class

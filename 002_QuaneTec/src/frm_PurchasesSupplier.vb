@@ -557,7 +557,7 @@ Public Class frm_PurchasesSupplier
         End If
     End Sub
     Private Sub frm_PurchasesSupplier_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
-
+        VisibleBtn(Me, Me.MdiParent)
     End Sub
 
 
