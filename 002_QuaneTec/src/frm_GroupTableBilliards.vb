@@ -454,6 +454,8 @@ Public Class frm_GroupTableBilliards
     End Sub
 
     Private Sub SaveImage()
+        ' A group saved without a picture has none to copy.
+        If ImageName = "" Then Exit Sub
         ' The destination is ..\Images\<group name>.png, matching the ImageName that Validation
         ' stored in the record.
         SavingImage(PictureBox1.ImageLocation, mypath.FullName & "\Images\" + txtTableNameGroup.Text + ".png")
@@ -553,9 +555,9 @@ Public Class frm_GroupTableBilliards
     Private Sub GetMaxGroupNo()
         Dim _dt As DataTable
         _dt = clsBilliardsTables.SelectMax_GroupID()
-        If _dt.Rows.Count > 0 Then
+        If _dt.Rows.Count > 0 AndAlso Not IsDBNull(_dt.Rows(0)("MaxRoomID")) Then
             ' The next number is the highest stored id plus one; for example, a maximum of 7 gives
-            ' 8. When no row comes back, numbering starts at 1.
+            ' 8. With no group yet (MAX gives NULL), numbering starts at 1.
             txtGroupNo.Text = _dt.Rows(0)("MaxRoomID") + 1
         Else
             txtGroupNo.Text = 1
