@@ -45,7 +45,7 @@ Public Class frm_ReceiptVoucher
 
     ''' <summary>
     ''' Clears the fields for the next voucher number. A rental installment (VoucherType 1) fills
-    ''' in its value.
+    ''' in its value and its customer.
     ''' </summary>
     Private Sub NewVoucher()
         txtReceiptVouchNo.Text = ReceiptVoucher.SelectLastSrl_ReceiptVouch() + 1
@@ -53,7 +53,7 @@ Public Class frm_ReceiptVoucher
         txtValue.Text = ""
         txtStatment.Text = ""
         If nCustIDFromSales <> -1 Then cmbCustomer.SelectedValue = nCustIDFromSales
-        If VoucherType = 1 Then txtValue.Text = VoucherValue
+        If VoucherType = 1 Then txtValue.Text = VoucherValue : cmbCustomer.SelectedValue = VoucherCustommerNo
         txtValue.ReadOnly = False
         btn_Save.Enabled = True
     End Sub

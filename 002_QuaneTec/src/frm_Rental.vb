@@ -58,9 +58,9 @@ Public Class frm_Rental
                 txt_name.Text = DG_Custmer.Rows.Item(e.RowIndex).Cells("Col_CustName").Value
                 txt_phone.Text = DG_Custmer.Rows.Item(e.RowIndex).Cells("Col_Phone").Value
                 txt_adress.Text = DG_Custmer.Rows.Item(e.RowIndex).Cells("Col_Address").Value
-                ' The row index of the chosen customer is kept in Label16 and later passed as
+                ' The chosen customer's number is kept in Label16 and later passed as
                 ' VoucherCustommerNo.
-                Label16.Text = e.RowIndex
+                Label16.Text = txt_No.Text
 
             Catch ex As Exception
             End Try
