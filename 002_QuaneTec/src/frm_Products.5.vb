@@ -209,6 +209,7 @@ Partial Public Class frm_Products
         CB_IsActive.Enabled = True
         CB_Isvisible.Enabled = True
         CB_QtyLessThanZero.Enabled = True
+        CB_scale.Enabled = True
         txtP_EDesc.Enabled = True
         btn_SaveNext.Enabled = True
         CB_RelatedItems.Enabled = True
