@@ -565,7 +565,9 @@ Public Class frm_GroupTableBilliards
     End Sub
 
     Private Sub txtTableNameGroup_GotFocus(sender As Object, e As EventArgs) Handles txtTableNameGroup.GotFocus
-        InputLanguage.CurrentInputLanguage = InputLanguage.InstalledInputLanguages(1)
+        ' The second installed input language, as the offers card takes it, only when there is one:
+        ' the index out of range, thrown while New puts the focus here, left the card's boxes uncleared.
+        If InputLanguage.InstalledInputLanguages.Count > 1 Then InputLanguage.CurrentInputLanguage = InputLanguage.InstalledInputLanguages(1)
     End Sub
 
     Private Sub btnItemSearchButton_Click(sender As Object, e As EventArgs) Handles btn_StripSearch.Click
