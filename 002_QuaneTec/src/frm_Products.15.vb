@@ -574,14 +574,14 @@ Partial Public Class frm_Products
     Private Sub txtP_Barcode_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles txtP_Barcode.Validating
         If Me.txtP_Barcode.Text.Trim <> "" Then
             ' A 7-character code starting with 21 to 25 is refused unless scale mode is on. For
-            ' example, "2312345" is refused. e.Cancel is left unset, so the user is steered back
-            ' by focus only.
+            ' example, "2312345" is refused and emptied for a new code: a code kept in the box would
+            ' be refused again each time the card takes the focus back from the message.
             If txtP_Barcode.Text.Length = 7 Then
                 If txtP_Barcode.Text.Substring(0, 2) = "21" Or txtP_Barcode.Text.Substring(0, 2) = "22" Or txtP_Barcode.Text.Substring(0, 2) = "23" Or txtP_Barcode.Text.Substring(0, 2) = "24" Or txtP_Barcode.Text.Substring(0, 2) = "25" Then
                     If CB_scale.Checked = False Then
                         Dim Msg As New frm_Msg(ChangeMessages("ThisbarcodecontainscalebarcodeandcontbedefineditPleasechangebarcode"), False, 0)
                         Msg.ShowDialog()
-                        txtP_Barcode.Focus()
+                        txtP_Barcode.Clear()
                         txtP_Barcode.SelectAll()
 
                     End If
