@@ -169,6 +169,14 @@ Public Class frm_Rental
         End If
     End Sub
 
+    ''' <summary>
+    ''' A click selects the contract value, so the amount typed replaces the 0.00 that a new
+    ''' contract starts with instead of following it.
+    ''' </summary>
+    Private Sub txt_TotalP_Click(sender As Object, e As EventArgs) Handles txt_TotalP.Click
+        txt_TotalP.SelectAll()
+    End Sub
+
     Private Sub txt_TotalP_TextChanged(sender As Object, e As EventArgs) Handles txt_TotalP.TextChanged
         Dim _value As Double = 0
         Dim _Gmoney As Integer = 1
