@@ -25,10 +25,10 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' The main buttons lie over the child windows' area: while a child is active they stay hidden,
-    ''' even after VisibleBtn has brought them back on another child's close.
+    ''' The main buttons lie over the child windows' area: when a child's close brings them back
+    ''' (VisibleBtn) while another child is still open, they are hidden again once the close is done.
     ''' </summary>
-    Private Sub MainForm_MdiChildActivate(sender As Object, e As EventArgs) Handles Me.MdiChildActivate
-        If ActiveMdiChild IsNot Nothing Then UnVisibleBtn()
+    Private Sub FlowLayoutPanel1_VisibleChanged(sender As Object, e As EventArgs) Handles FlowLayoutPanel1.VisibleChanged
+        If FlowLayoutPanel1.Visible AndAlso IsHandleCreated Then BeginInvoke(Sub() If ActiveMdiChild IsNot Nothing Then UnVisibleBtn())
     End Sub
 End Class
