@@ -24,4 +24,12 @@ Partial Public Class MainForm
             btn.Visible = False
         Next
     End Sub
+
+    ''' <summary>
+    ''' The main buttons lie over the child windows' area: when a child's close brings them back
+    ''' (VisibleBtn) while another child is still open, they are hidden again once the close is done.
+    ''' </summary>
+    Private Sub FlowLayoutPanel1_VisibleChanged(sender As Object, e As EventArgs) Handles FlowLayoutPanel1.VisibleChanged
+        If FlowLayoutPanel1.Visible AndAlso IsHandleCreated Then BeginInvoke(Sub() If ActiveMdiChild IsNot Nothing Then UnVisibleBtn())
+    End Sub
 End Class

@@ -58,9 +58,9 @@ Public Class frm_Rental
                 txt_name.Text = DG_Custmer.Rows.Item(e.RowIndex).Cells("Col_CustName").Value
                 txt_phone.Text = DG_Custmer.Rows.Item(e.RowIndex).Cells("Col_Phone").Value
                 txt_adress.Text = DG_Custmer.Rows.Item(e.RowIndex).Cells("Col_Address").Value
-                ' The row index of the chosen customer is kept in Label16 and later passed as
+                ' The chosen customer's number is kept in Label16 and later passed as
                 ' VoucherCustommerNo.
-                Label16.Text = e.RowIndex
+                Label16.Text = txt_No.Text
 
             Catch ex As Exception
             End Try
@@ -167,6 +167,14 @@ Public Class frm_Rental
 
             Label11.Text = _value / Val(Label6.Text)
         End If
+    End Sub
+
+    ''' <summary>
+    ''' A click selects the contract value, so the amount typed replaces the 0.00 that a new
+    ''' contract starts with instead of following it.
+    ''' </summary>
+    Private Sub txt_TotalP_Click(sender As Object, e As EventArgs) Handles txt_TotalP.Click
+        txt_TotalP.SelectAll()
     End Sub
 
     Private Sub txt_TotalP_TextChanged(sender As Object, e As EventArgs) Handles txt_TotalP.TextChanged
