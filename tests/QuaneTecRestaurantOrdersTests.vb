@@ -49,6 +49,14 @@ Public Class QuaneTecRestaurantOrdersTests
         frm.btn_Total.PerformClick()
     End Sub
 
+    ' A delivery's receipt prints the point's number of delivery copies, none on a new database,
+    ' while the sales report's print-all test counts a receipt for each sale of the day.
+    Private Sub Forget(ByVal sale As Integer)
+        db.Scalar("DELETE FROM DriverDispatch WHERE OrderNo = N'" & sale & "'")
+        db.Scalar("DELETE FROM SlaveInv WHERE Inv_No = " & sale)
+        db.Scalar("DELETE FROM MasterInvoice WHERE Invoice_No = " & sale)
+    End Sub
+
     Private Function LastInvoice() As Integer
         Return CInt(db.Scalar("SELECT MAX(Invoice_No) FROM MasterInvoice"))
     End Function
@@ -70,6 +78,7 @@ Public Class QuaneTecRestaurantOrdersTests
         Dim sale = LastInvoice()
         Assert.Equal(3103, CInt(db.Scalar("SELECT Delivery_Man_No FROM MasterInvoice WHERE Invoice_No = " & sale)))
         Assert.Equal(2, CInt(db.Scalar("SELECT Order_Type_No FROM MasterInvoice WHERE Invoice_No = " & sale)))
+        Forget(sale)
     End Sub
 
     ' A takeaway sold while drivers exist takes no driver and is not on the dispatch list.
@@ -102,6 +111,7 @@ Public Class QuaneTecRestaurantOrdersTests
         Dim sale = LastInvoice()
         Assert.Equal(1, CInt(db.Scalar("SELECT COUNT(*) FROM DriverDispatch WHERE OrderNo = N'" & sale & "'")))
         Assert.Equal("3102 Sami Haddad 0 19:00", db.Scalar("SELECT CAST(DriverID AS nvarchar) + N' ' + DriverName + N' ' + CAST(Status AS nvarchar) + N' ' + CONVERT(nvarchar(5), D_Time, 108) FROM DriverDispatch WHERE OrderNo = N'" & sale & "'"))
+        Forget(sale)
     End Sub
 
     ' With no time typed (the box's empty mask) the pending delivery still reaches the list.
@@ -114,6 +124,7 @@ Public Class QuaneTecRestaurantOrdersTests
                           End Using
                       End Sub)
         Assert.Equal(1, CInt(db.Scalar("SELECT COUNT(*) FROM DriverDispatch WHERE OrderNo = N'" & LastInvoice() & "' AND DriverID = 3102")))
+        Forget(LastInvoice())
     End Sub
 
     ' An order for later is a takeaway and shows no date or time boxes that it would not keep.
@@ -185,6 +196,9 @@ Public Class QuaneTecRestaurantOrdersTests
                                                                        End Sub)
                               frm.btn_SplitTables.PerformClick()
                               Assert.Equal(2, frm.nformationOFOrdersGV.Rows.Count)
+                              ' The table stays open on the screen and is held again.
+                              frm.btn_Hold.PerformClick()
+                              Assert.Equal(0, frm.nformationOFOrdersGV.Rows.Count)
                           End Using
                       End Sub)
         Assert.True(refused)
@@ -208,28 +222,34 @@ Public Class QuaneTecRestaurantOrdersTests
     ' refresh, and the sales screen's finish key (the screen's Add) takes it off.
     <Fact>
     Public Sub OrderSoldAfterScreen1OpenedIsShownAndFinished()
+        ' The other tests' open orders and held tables are served.
         db.Scalar("UPDATE MasterInvoice SET ReturnToOrderScreen1 = 0")
+        db.Scalar("UPDATE TempSlaveTable SET ReturnToOrderScreen1 = 0")
         db.Scalar("UPDATE Screens SET ScreenActive = 1 WHERE ScreenNo = 1")
         Item("31111", "Chicken Shawarma Plate", 4.5)
         modGame.StartTime = "00:00"
         modGame.EndTime = "23:59"
-        Dim sale As Integer
-        Screens.OnSta(Sub()
-                          Using screen As New frm_OrderSecreen1X, main As New MainForm("")
-                              screen.Show()
-                              Using frm = SalesScreen("31111")
-                                  Pay(frm, Sub(p) p.RB_Takeaway.Checked = True)
-                                  sale = LastInvoice()
-                                  Screens.CallPrivate(main, "TimerScreen1_Tick", main, EventArgs.Empty)
-                                  Assert.Single(Slots(screen).Where(Function(l) CStr(l.Tag) = CStr(sale)))
-                                  modGame.ActiveScreens = True
-                                  frm.ActiveControl = frm.tbBarCode
-                                  Screens.CallPrivate(frm, "frmFrontOffice_KeyDown", frm, New KeyEventArgs(Keys.Add))
+        Dim sale As Integer, shown As Boolean
+        Try
+            Screens.OnSta(Sub()
+                              Using screen As New frm_OrderSecreen1X, main As New MainForm("")
+                                  screen.Show()
+                                  Using frm = SalesScreen("31111")
+                                      Pay(frm, Sub(p) p.RB_Takeaway.Checked = True)
+                                      sale = LastInvoice()
+                                      Screens.CallPrivate(main, "TimerScreen1_Tick", main, EventArgs.Empty)
+                                      shown = Slots(screen).Any(Function(l) CStr(l.Tag) = CStr(sale))
+                                      modGame.ActiveScreens = True
+                                      frm.ActiveControl = frm.tbBarCode
+                                      Screens.CallPrivate(frm, "frmFrontOffice_KeyDown", frm, New KeyEventArgs(Keys.Add))
+                                  End Using
                               End Using
-                          End Using
-                      End Sub)
-        db.Scalar("UPDATE Screens SET ScreenActive = 0 WHERE ScreenNo = 1")
-        modGame.ActiveScreens = False
+                          End Sub)
+        Finally
+            db.Scalar("UPDATE Screens SET ScreenActive = 0 WHERE ScreenNo = 1")
+            modGame.ActiveScreens = False
+        End Try
+        Assert.True(shown)
         Assert.False(CBool(db.Scalar("SELECT ReturnToOrderScreen1 FROM MasterInvoice WHERE Invoice_No = " & sale)))
     End Sub
 
@@ -250,29 +270,32 @@ Public Class QuaneTecRestaurantOrdersTests
         OpenAndClosePoint.AddOpenAndClosePoint(POSBuissnes.CSModule.GetPos, Date.Today)
         db.Scalar("UPDATE UserPremissions SET ReturnProduct_Password = N'45' WHERE User_ID = 1")
         Dim variance As String = ""
-        Screens.OnSta(Sub()
-                          For Each b In {"31112", "31113"}
-                              Using frm = SalesScreen(b)
-                                  Pay(frm, Sub(p) p.RB_Takeaway.Checked = True)
+        Try
+            Screens.OnSta(Sub()
+                              For Each b In {"31112", "31113"}
+                                  Using frm = SalesScreen(b)
+                                      Pay(frm, Sub(p) p.RB_Takeaway.Checked = True)
+                                  End Using
+                              Next
+                              Using frm = SalesScreen("31114")
+                                  Screens.WhenOpen(Of frmPayment2)(Sub(p)
+                                                                       Screens.WhenOpen(Of frm_Password)(Sub(k) Screens.Press(k, "button4", "button5", "done"))
+                                                                       Screens.Press(p, "btn_ReturnsProduct")
+                                                                   End Sub)
+                                  frm.btn_Total.PerformClick()
                               End Using
-                          Next
-                          Using frm = SalesScreen("31114")
-                              Screens.WhenOpen(Of frmPayment2)(Sub(p)
-                                                                   Screens.WhenOpen(Of frm_Password)(Sub(k) Screens.Press(k, "button4", "button5", "done"))
-                                                                   Screens.Press(p, "btn_ReturnsProduct")
-                                                               End Sub)
-                              frm.btn_Total.PerformClick()
-                          End Using
-                          Using close As New Frm_CloseCash
-                              close.Show()
-                              Dim cash = close.Gv_multiPayment.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells(0).Value) = 1)
-                              cash.Cells(close.col_ManualCount.Index).Value = "9.75"
-                              Screens.CallPrivate(close, "ShowTotals")
-                              variance = close.lbl_TotalVan.Text
-                          End Using
-                      End Sub)
-        db.Scalar("UPDATE UserPremissions SET ReturnProduct_Password = N'' WHERE User_ID = 1")
-        db.Scalar("DELETE FROM OpenAndClosePoint")
+                              Using close As New Frm_CloseCash
+                                  close.Show()
+                                  Dim cash = close.Gv_multiPayment.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells(0).Value) = 1)
+                                  cash.Cells(close.col_ManualCount.Index).Value = "9.75"
+                                  Screens.CallPrivate(close, "ShowTotals")
+                                  variance = close.lbl_TotalVan.Text
+                              End Using
+                          End Sub)
+        Finally
+            db.Scalar("UPDATE UserPremissions SET ReturnProduct_Password = N'' WHERE User_ID = 1")
+            db.Scalar("DELETE FROM OpenAndClosePoint")
+        End Try
         Assert.Equal("0.00", variance)
     End Sub
 
