@@ -421,6 +421,7 @@ Partial Class frmFrontOffice
         Me.btn_Alart.Size = New System.Drawing.Size(90, 40)
         Me.btn_Alart.Text = "Alart"
         Me.btn_Alart.UseVisualStyleBackColor = True
+        Me.btn_Alart.Visible = False
         Me.btn_Alart.Name = "btn_Alart"
         '
         'FlowLayoutPanel1
@@ -458,6 +459,7 @@ Partial Class frmFrontOffice
         Me.btn_SplitTables.Size = New System.Drawing.Size(90, 40)
         Me.btn_SplitTables.Text = "SplitTables"
         Me.btn_SplitTables.UseVisualStyleBackColor = True
+        Me.btn_SplitTables.Visible = False
         Me.btn_SplitTables.Name = "btn_SplitTables"
         '
         'lblP2

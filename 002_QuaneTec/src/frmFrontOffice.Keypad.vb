@@ -21,9 +21,11 @@ Partial Public Class frmFrontOffice
         tbBarCode.Focus()
     End Sub
 
-    ''' <summary>Shows the items that fell to their minimum stock during this sale.</summary>
+    ''' <summary>Shows the items that fell to their minimum stock during this sale, by name.</summary>
     Private Sub btn_Alart_Click(sender As Object, e As EventArgs) Handles btn_Alart.Click
-        ShowMessage(ProductNameOutlimitOfRequest)
+        Using frm As New frm_Msg(ProductNameOutlimitOfRequest, False, 0)
+            frm.ShowDialog()
+        End Using
         ProductNameOutlimitOfRequest = ""
         btn_Alart.Visible = False
         tbBarCode.Focus()
@@ -57,10 +59,14 @@ Partial Public Class frmFrontOffice
         tbBarCode.Focus()
     End Sub
 
-    ''' <summary>Holds the order again in split-and-merge mode, so part of it goes to another table.</summary>
+    ''' <summary>
+    ''' Holds the order again in split-and-merge mode: the lines picked in the table picker go to
+    ''' the table picked there, the rest stays on this one; the next Hold is a plain one again.
+    ''' </summary>
     Private Sub btn_SplitTables_Click(sender As Object, e As EventArgs) Handles btn_SplitTables.Click
         IsSplitAndMarge = True
         HoledTable(sender, e)
+        IsSplitAndMarge = False
     End Sub
 
     ''' <summary>The chosen price level (1 to 3) redraws the items at that price.</summary>
