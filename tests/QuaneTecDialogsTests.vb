@@ -7,16 +7,31 @@ Imports QuaneTec
 ' open dialog and presses its buttons, and the test reads what the screen took from it.
 Friend Module Screens
     ' WinForms wants a single-threaded apartment; the test body runs on one and its failure is
-    ' handed back.
+    ' handed back. A screen still open after 100 s (a dialog nobody answers) is closed, so that
+    ' its thread ends and the test fails naming what stayed open.
     Public Sub OnSta(ByVal body As Action)
         Dim failure As Exception = Nothing
         Dim t As New Thread(Sub()
+                                Dim stuck As String = Nothing
+                                Dim watchdog As New System.Windows.Forms.Timer With {.Interval = 100000}
+                                AddHandler watchdog.Tick, Sub()
+                                                              watchdog.Stop()
+                                                              Dim open = Application.OpenForms.Cast(Of Form)().Reverse().ToList()
+                                                              stuck = String.Join(", ", open.Select(Function(f) f.Name & " """ & f.Text & """"))
+                                                              For Each f In open
+                                                                  f.Dispose()
+                                                              Next
+                                                          End Sub
                                 Try
                                     ' The program's language, English (1), as the login sets it.
                                     GetType(frm_Password).Assembly.GetType("QuaneTec.modGame").GetField("InterfaceLanguage").SetValue(Nothing, 1)
+                                    watchdog.Start()
                                     body()
                                 Catch ex As Exception
                                     failure = ex
+                                Finally
+                                    watchdog.Dispose()
+                                    If stuck IsNot Nothing Then failure = New Exception("the screen did not return; open: " & stuck, failure)
                                 End Try
                             End Sub)
         t.SetApartmentState(ApartmentState.STA)

@@ -15,6 +15,9 @@ Public Class QuaneTecRestaurantOrdersTests
         Directory.SetCurrentDirectory(db.Folder)
         PrintCrystalReport.r_CompID = 1
         PrintCrystalReport.r_BranchID = 1
+        ' No table stays open from another test's sales screen (the open table is the program's
+        ' one global, which only a hold, a payment or a recall sets back).
+        modGame.nR_ID = -1
         If CInt(db.Scalar("SELECT COUNT(*) FROM SubCategories WHERE Sub_Cat_ID = 31")) = 0 Then
             db.Scalar("INSERT INTO SubCategories (Sub_Cat_ID, Sub_Cat_ADesc, Sub_Cat_EDesc, Cat_No, Secondary_Printer, IsVisible, IsCombo, CompID, BranchID) VALUES (31, N'Kitchen', N'Kitchen', 1, N'1', 1, 0, 1, 1)")
             ' Two users that the user card saves as drivers (phone "d").
