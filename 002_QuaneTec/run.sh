@@ -22,6 +22,6 @@ if ! grep -q 'key="InternetCheckHost"' QuaneTec.exe.config; then
   grep -q '<appSettings>' QuaneTec.exe.config || sed -i 's|</configuration>|  <appSettings>\n  </appSettings>\n</configuration>|' QuaneTec.exe.config
   sed -i 's|<appSettings>|<appSettings>\n    <add key="InternetCheckHost" value="127.0.0.1" />|' QuaneTec.exe.config
 fi
-export LANG=en_GB.UTF-8 MONO_IOMAP=all ALSA_CONFIG_PATH="/usr/share/alsa/alsa.conf:$root/stubs/Sound/asound.conf" PATH="$root/stubs/Programs:$PATH" POS_SPOOL="${POS_SPOOL:-$PWD/spool}"
+export LANG=en_GB.UTF-8 MONO_IOMAP=all LD_LIBRARY_PATH="$PWD${LD_LIBRARY_PATH:+:$LD_LIBRARY_PATH}" PATH="$root/stubs/Programs:$PATH" POS_SPOOL="${POS_SPOOL:-$PWD/spool}"
 cp -f "$root/stubs/Programs/opendrw" . 2>/dev/null || true
 if [ -n "${DISPLAY:-}" ]; then exec mono QuaneTec.exe; else exec xvfb-run -a mono QuaneTec.exe; fi
