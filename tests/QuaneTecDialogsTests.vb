@@ -37,6 +37,10 @@ Friend Module Screens
         t.SetApartmentState(ApartmentState.STA)
         t.Start()
         Assert.True(t.Join(120000), "the screen did not return")
+        ' The screen's fonts are finalized now, while no screen runs: libgdiplus and fontconfig
+        ' corrupt memory when the finalizer thread deletes a font while another thread makes one.
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
         If failure IsNot Nothing Then Throw New Exception("on the screen's thread", failure)
     End Sub
 
