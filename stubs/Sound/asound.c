@@ -6,11 +6,9 @@
  * and the README's test command put the folder that holds this library first on LD_LIBRARY_PATH. */
 #include <stdlib.h>
 
-typedef struct { int state; } pcm_t;
-
 int snd_pcm_open(void **pcm, const char *name, int stream, int mode) {
     if (!pcm) return -22;
-    *pcm = calloc(1, sizeof(pcm_t));
+    *pcm = calloc(1, 16);
     return *pcm ? 0 : -12;
 }
 int snd_pcm_close(void *pcm) { free(pcm); return 0; }
