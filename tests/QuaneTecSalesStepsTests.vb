@@ -101,7 +101,6 @@ Public Class QuaneTecSalesStepsTests
     ' sells a weight barcode of it: 1.250 kg at its price.
     <Fact>
     Public Sub ScaleItemMadeOnTheCardSellsItsWeight()
-        db.Scalar("IF NOT EXISTS (SELECT 1 FROM Units WHERE Unit_ID = 2) INSERT INTO Units (Unit_ID, Unit_ADesc, Unit_EDesc) VALUES (2, N'Kg', N'Kg')")
         db.Scalar("INSERT INTO MainCategories (Cat_ID, Cat_ADesc, Cat_EDesc, CompID, BranchID) VALUES (294, 'Butcher', 'Butcher', 1, 1)")
         db.Scalar("INSERT INTO SubCategories (Sub_Cat_ID, Sub_Cat_ADesc, Sub_Cat_EDesc, Cat_No, MainCategory_ID, CompID, BranchID) VALUES (2941, 'Lamb', 'Lamb', 294, 294, 1, 1)")
         Dim barcode As String = Nothing

@@ -727,10 +727,10 @@ namespace ValroNex
                     DBAcc.Acc_Tran_days.InsertOnSubmit(Acc0);
 
                  
-                    // A Tax_free_Card_No of "0" splits the tax onto its own debit line, 14.4 in
-                    // the example. Any other value posts no tax line, and the purchase account
-                    // takes the whole 104.4 instead.
-                    if (Master.Tax_free_Card_No.ToString() == "0")
+                    // A Tax_free_Card_No of "0", or none (as the purchase screen saves it), splits
+                    // the tax onto its own debit line, 14.4 in the example. Any other value posts
+                    // no tax line, and the purchase account takes the whole 104.4 instead.
+                    if ((Master.Tax_free_Card_No ?? "0") == "0")
                     {
                         Acc_Tran_day Acc = new Acc_Tran_day();
                         Acc.TranNumber = 1;
@@ -767,7 +767,7 @@ namespace ValroNex
                   
                     // TranNumber stays consecutive whether or not the tax line exists: 0, 1, 2
                     // with the tax line, or 0, 1 without it.
-                    if (Master.Tax_free_Card_No.ToString() == "0")
+                    if ((Master.Tax_free_Card_No ?? "0") == "0")
                     {
                         Acc2.TranNumber = 2;
                     }
@@ -780,7 +780,7 @@ namespace ValroNex
                     Acc2.VoutcherTypeNo = Convert.ToInt32(Setting.VtP);
                     Acc2.Vo_no = Convert.ToInt32(Voucher);
                     Acc2.Vo_date = Convert.ToDateTime(Master.Sell_Date);
-                    if (Master.Tax_free_Card_No.ToString() == "0")
+                    if ((Master.Tax_free_Card_No ?? "0") == "0")
                     {
                         // Net cost only, 90 in the example. Together with the tax line (90 +
                         // 14.4), this equals the credit of 104.4.
@@ -1130,7 +1130,7 @@ namespace ValroNex
 
 
 
-                    if (Master.Tax_free_Card_No.ToString() == "0")
+                    if ((Master.Tax_free_Card_No ?? "0") == "0")
                     {
                         Acc_Tran_day Acc = new Acc_Tran_day();
                         Acc.TranNumber = 1;
@@ -1165,7 +1165,7 @@ namespace ValroNex
 
                     Acc_Tran_day Acc2 = new Acc_Tran_day();
 
-                    if (Master.Tax_free_Card_No.ToString() == "0")
+                    if ((Master.Tax_free_Card_No ?? "0") == "0")
                     {
                         Acc2.TranNumber = 2;
                     }
@@ -1178,7 +1178,7 @@ namespace ValroNex
                     Acc2.VoutcherTypeNo = Convert.ToInt32(Setting.VtP);
                     Acc2.Vo_no = Convert.ToInt32(Voucher);
                     Acc2.Vo_date = Convert.ToDateTime(Master.Sell_Date);
-                    if (Master.Tax_free_Card_No.ToString() == "0")
+                    if ((Master.Tax_free_Card_No ?? "0") == "0")
                     {
                         Acc2.Debt = Convert.ToDouble(Slave.Sum(R => (R.Qty * R.Item_Cost) - (R.Discount_Per / 100) * R.Qty * R.Item_Cost));
                     }

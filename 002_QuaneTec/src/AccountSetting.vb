@@ -68,21 +68,22 @@ Public Class AccountSetting
             ' With no row for the branch, the combos are left as they are.
             If dt.Rows.Count > 0 Then
                 _ID = dt.Rows(0)("ID")
-                ' A stored id missing from a combo's list leaves that combo with no selection.
-                cmb_Cash.SelectedValue = dt.Rows(0)("CashAccount")
-                Cmb_Sales.SelectedValue = dt.Rows(0)("SalesAccount")
-                cmb_Purchase.SelectedValue = dt.Rows(0)("PurchaseAccount")
-                Cmb_SaleReturn.SelectedValue = dt.Rows(0)("RSalesAccount")
-                cmb_PurchaseReturn.SelectedValue = dt.Rows(0)("RPurchaseAccount")
-                Cmb_Customers.SelectedValue = dt.Rows(0)("CustomersAccount")
-                Cmb_Tax0.SelectedValue = dt.Rows(0)("Tax0")
-                Cmb_Suppliers.SelectedValue = dt.Rows(0)("Suppliers")
-                Cmb_Tax4.SelectedValue = dt.Rows(0)("Tax4")
-                Cmb_Discount.SelectedValue = dt.Rows(0)("Discount")
-                Cmb_Tax8.SelectedValue = dt.Rows(0)("Tax8")
-                Cmb_Services.SelectedValue = dt.Rows(0)("Services")
-                Cmb_Tax16.SelectedValue = dt.Rows(0)("Tax16")
-                Cmb_Cards.SelectedValue = dt.Rows(0)("Cards")
+                ' A stored id missing from a combo's list leaves that combo with no selection. The
+                ' accounts' ids are text in their lists (Acc_AccountDetail), the voucher types' numbers.
+                cmb_Cash.SelectedValue = dt.Rows(0)("CashAccount").ToString
+                Cmb_Sales.SelectedValue = dt.Rows(0)("SalesAccount").ToString
+                cmb_Purchase.SelectedValue = dt.Rows(0)("PurchaseAccount").ToString
+                Cmb_SaleReturn.SelectedValue = dt.Rows(0)("RSalesAccount").ToString
+                cmb_PurchaseReturn.SelectedValue = dt.Rows(0)("RPurchaseAccount").ToString
+                Cmb_Customers.SelectedValue = dt.Rows(0)("CustomersAccount").ToString
+                Cmb_Tax0.SelectedValue = dt.Rows(0)("Tax0").ToString
+                Cmb_Suppliers.SelectedValue = dt.Rows(0)("Suppliers").ToString
+                Cmb_Tax4.SelectedValue = dt.Rows(0)("Tax4").ToString
+                Cmb_Discount.SelectedValue = dt.Rows(0)("Discount").ToString
+                Cmb_Tax8.SelectedValue = dt.Rows(0)("Tax8").ToString
+                Cmb_Services.SelectedValue = dt.Rows(0)("Services").ToString
+                Cmb_Tax16.SelectedValue = dt.Rows(0)("Tax16").ToString
+                Cmb_Cards.SelectedValue = dt.Rows(0)("Cards").ToString
 
                 Cmb_Vtinv.SelectedValue = dt.Rows(0)("Vtinv")
                 CmbVtP.SelectedValue = dt.Rows(0)("VtP")

@@ -168,6 +168,9 @@ Partial Public Class MainForm
         ' Mono alone: this change restacks the form's child windows in reverse, which lays the MDI area over
         ' the buttons; bringing each to the front from the last keeps the designer's order.
         For i = 1 To Controls.Count : Controls(Controls.Count - 1).BringToFront() : Next
+        ' The button panel is laid out with its buttons' visibility as set above, as a child's close
+        ' lays it out when it shows the panel again (Mono does not while the window is loading).
+        FlowLayoutPanel1.PerformLayout()
         btnInvoice.Focus()
     End Sub
     ''' <summary>

@@ -2760,9 +2760,9 @@ UPDATE SettingsProgram SET Status = N'20' WHERE ID = 260;
 -- Setting 242 (arrSetting(241)) is BlackStart, the wait tab's start number of its orders (1000 or
 -- more); the login deletes held orders and tables from it up when it finds no internet.
 UPDATE SettingsProgram SET Status = N'1000' WHERE ID = 242;
--- Settings 101 and 222 (arrSetting(100) and (221)) are the backup files' paths, which the backup tab
--- sets; empty is none.
-UPDATE SettingsProgram SET Status = N'' WHERE ID IN (101, 222);
+-- Settings 101 and 221 (arrSetting(100) and (220)) are the backup files' paths, which the backup tab
+-- sets; empty is none. Setting 222 (arrSetting(221)), the points tab's RB_ByQty, stays 0 (False).
+UPDATE SettingsProgram SET Status = N'' WHERE ID IN (101, 221);
 -- Setting 57 (arrSetting(56)) is the cash printer, one of the installed printers that the General
 -- tab lists: POS, the till's printer queue.
 UPDATE SettingsProgram SET Status = N'POS' WHERE ID = 57;
@@ -2830,7 +2830,9 @@ INSERT INTO CustomersGroups_Status (CustGrp_Status_ID, CustGrp_Status_Desc, Cust
 INSERT INTO Tbl_Cities (ID, ArName, EnName, CompID, BranchID) VALUES (1, N'المدينة', N'City', 1, 1);
 INSERT INTO Tbl_Region (ID, CityID, ArName, EnName, DeliveryValue, DeliveryCost, BranchID, IsActive, CompID) VALUES (1, 1, N'المنطقة', N'Region', N'0', N'0', 1, 1, 1);
 INSERT INTO Stores (Store_ID, Store_AName, Store_EName, SalesStore, PurchasesStore, BranchNo, BranchID, CompID) VALUES (1, N'المخزن الرئيسي', N'Main store', 1, 1, 1, 1, 1);
-INSERT INTO Units (Unit_ID, Unit_ADesc, Unit_EDesc) VALUES (1, N'حبة', N'Piece');
+-- Unit 2 is the weight unit: the item card's scale button gives it, and the sales screen reads a
+-- scale barcode's digits as thousandths of it.
+INSERT INTO Units (Unit_ID, Unit_ADesc, Unit_EDesc) VALUES (1, N'حبة', N'Piece'), (2, N'كيلو', N'Kg');
 INSERT INTO Tax (Tax_ID, TaxARDesc, TAXEnDesc, Tax_Value, NORSANIAActive) VALUES (1, N'بدون ضريبة', N'No tax', 0, 1);
 INSERT INTO TaxTypes (Tax_ID, Tax_Value, Tax_Desc) VALUES (1, 0, N'No tax');
 -- One row per language that a user can be given on the user card (ID as InterfaceLanguage: 1 English,

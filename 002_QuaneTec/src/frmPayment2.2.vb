@@ -389,7 +389,8 @@ Partial Public Class frmPayment2
             ' The caller reads these after the dialog closes, with bIsDoneAndSave.
             returnVlue = Val(Change.Text)
             SelectedValueCustomerCombo = cmdCustomer.SelectedValue
-            CustomerPointPayed = Val(DtMultiPayment.Compute("Sum(PayValue)", "PaymentType='" & CInt(PaymentsTypes.PointsCard) & "'").ToString)
+            ' The money paid by points, as the points that the card gives for it.
+            CustomerPointPayed = Val(DtMultiPayment.Compute("Sum(PayValue)", "PaymentType='" & CInt(PaymentsTypes.PointsCard) & "'").ToString) / IIf(Val(PointValue) = 0, 1, Val(PointValue))
             bIsTaxFree = CB_TaxFree.Checked
             If dtpDriver.Visible Then
                 DriverDate = dtpDriver.Value
@@ -586,12 +587,12 @@ Partial Public Class frmPayment2
     End Sub
 
     ''' <summary>
-    ''' Points pay at most the amount left.
+    ''' Points pay at most the amount left, each at the points tab's value (PointValue).
     ''' </summary>
     Private Sub CB_PayPoint_CheckedChanged(sender As Object, e As EventArgs) Handles CB_PayPoint.CheckedChanged
         If CB_PayPoint.Checked Then
             cmbcreditCardType.SelectedValue = CInt(PaymentsTypes.PointsCard)
-            Txt_payment.Text = Math.Min(TxtPoints, CDec(Val(Txt_payment.Tag))).ToString("0.00")
+            Txt_payment.Text = Math.Min(TxtPoints * CDec(Val(PointValue)), CDec(Val(Txt_payment.Tag))).ToString("0.00")
         Else
             cmbcreditCardType.SelectedIndex = 0
             Txt_payment.Text = Txt_payment.Tag

@@ -483,7 +483,7 @@ Public Class frm_ContractGroup
         If IDDataset.Tables(0).Rows.Count > 0 Then
 
             txtCustGName.Text = IDDataset.Tables(0).Rows(0).Item(1).ToString
-            cmbCustGstatus.SelectedValue = IDDataset.Tables(0).Rows(0).Item(2).ToString
+            cmbCustGstatus.SelectedValue = IDDataset.Tables(0).Rows(0).Item(2)
             txtGroupDiscount.Text = IDDataset.Tables(0).Rows(0).Item(3).ToString
             txtCustGNameEng.Text = IDDataset.Tables(0).Rows(0).Item(4).ToString
         Else

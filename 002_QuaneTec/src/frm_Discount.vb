@@ -318,11 +318,12 @@ Public Class frm_Discount
 
         End Try
         ' Auto-confirm path. Setting the text runs the cap check first. If the value was cleared,
-        ' Done sees empty text and the form stays open.
+        ' Done sees empty text and the form stays open. Done runs once the dialog runs: a Close
+        ' inside Load does not end ShowDialog under Mono.
         If IsLoaded = False Then
             ok.Text = Val(DiscCust)
             RB_AllItem.Checked = True
-            Button11_Click(sender, e)
+            BeginInvoke(New Action(Sub() Button11_Click(sender, e)))
         End If
         SharedFunction.ChangeLanguage(Me)
     End Sub

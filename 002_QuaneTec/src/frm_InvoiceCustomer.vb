@@ -184,8 +184,8 @@ Public Class frm_InvoiceCustomer
     Private Sub AddNewRecord()
         ' The argument order differs from ModifyCustomer: here the address comes before the phone
         ' and fax. Trailing zeros and empty strings fill fields this form does not edit; the company
-        ' is the till's, as the customer card passes it.
-        Dim CustomerObj As New POSBuissnes.Customer(CType(txtCustNo.Text, Integer), CType(cmbCustGrp.SelectedValue, Integer), txtCustSSN.Text, Me.txtCustName.Text, txtCustAddress.Text, txtCustPhone.Text, txtCustFax.Text, txtCustEMail.Text, txtNotes.Text, txtContactName.Text, txtContactSSN.Text, txtContactMob.Text, txtContactEmail.Text, Val(txtMax.Text), cmbCustStatus.SelectedValue, Val(txtDiscount.Text), CInt(Me.cmbPayType.SelectedValue), Me.CB_NeedStamp.Checked, Me.cmbTaxType.SelectedValue, Me.cmbTypePrice.SelectedValue, CInt(txt_D_No.Text), CDate(Dp_register.Text), "", CDate(Me.DTP_StartContract.Text), CDate(Me.DTP_EndContract.Text), 0, 0, 0, 0, "", "", 0, 0, 0, 0, "", "", CompID, "")
+        ' and branch are the till's, as the customer card passes them.
+        Dim CustomerObj As New POSBuissnes.Customer(CType(txtCustNo.Text, Integer), CType(cmbCustGrp.SelectedValue, Integer), txtCustSSN.Text, Me.txtCustName.Text, txtCustAddress.Text, txtCustPhone.Text, txtCustFax.Text, txtCustEMail.Text, txtNotes.Text, txtContactName.Text, txtContactSSN.Text, txtContactMob.Text, txtContactEmail.Text, Val(txtMax.Text), cmbCustStatus.SelectedValue, Val(txtDiscount.Text), CInt(Me.cmbPayType.SelectedValue), Me.CB_NeedStamp.Checked, Me.cmbTaxType.SelectedValue, Me.cmbTypePrice.SelectedValue, CInt(txt_D_No.Text), CDate(Dp_register.Text), "", CDate(Me.DTP_StartContract.Text), CDate(Me.DTP_EndContract.Text), 0, 0, 0, LocalBranchNo, "", "", 0, 0, 0, 0, "", "", CompID, "")
         Dim Result As Integer = CustomerObj.SaveCustomer
         ' 0 means success and -1 means no message, but both go on to reset the form. 1 shows a
         ' failure message and keeps the entered data for correction.

@@ -922,8 +922,8 @@ Public Class frm_Login
         End If
     End Sub
     ''' <summary>
-    ''' Shown again when the main window or the sales screen closes, the login lists the users as
-    ''' they are now (one made on the user card meanwhile), as its Load lists them.
+    ''' Shown again when the main window or the sales screen closes, the login lists the users and
+    ''' reads the settings as they are now (a user made on the user card meanwhile), as its Load does.
     ''' </summary>
     Private Sub frmLogin_VisibleChanged(sender As Object, e As EventArgs) Handles MyBase.VisibleChanged
         If Not Visible OrElse cmdUsersName.DataSource Is Nothing Then Exit Sub
@@ -932,7 +932,21 @@ Public Class frm_Login
         Else
             cmdUsersName.DataSource = User.GetAll_UserInformations(LocalBranchNo, CompID).Tables(0)
         End If
+        ' The settings too, as a settings screen meanwhile saved them (order screens, kitchen printers).
+        arrsetting = Get_ProgramSettings()
+        ReadSettingsOfProgram()
     End Sub
+    ''' <summary>The settings that the login and the windows it opens keep, as the point's settings are now.</summary>
+    Private Function ReadSettingsOfProgram() As Boolean
+        Return User.FillSettingsOfProgram(DeleteHoldPassword, LetterInTheHold, PricesOfItemPreTax, TypeOfSystemIsRestaurant, ValueOfTaxInGeneral,
+            DeliveryValue, MaxPerOfDiscountInGeneral, sOpenCashPassword, DisplayCustomerScreen, DisplayCustomerScreenPositionX, DisplayCustomerScreenPositionY,
+            CashPriterName, OpenCashType, AllowOpenCash, EnableCustomerDisplayCOM1, DisplayMessagesMethod, EffectivenessCheckVersion, bckShowMsg, bckPass, bckPath,
+            GSShowPurch, DiscountOnCombo, PassDiscountOnCombo, ChangeSalePrice, PassChangeSalePrice, ComboDiscountRate, ReplaceP1P2, ShowPrice2ItemCard, HideCurrQtyAndDiff, PrintHoldBuissnes,
+            ChangeItemQty, ValidDate, CalDelValWithSalesReport, CalDelCostWithSalesReport, ComName, SalePriceType, DeliveryTaxPer, FlavoreTaxPer, DeliveryCostTaxPer,
+            ShowOrderSecreen, OrderXPosition, OrderYPosition, DirectPrintToA4, A4PrinterName, ShowScaleItems, ReturnNoDays, ReturnFromInvoice, NoOfInvoiceCopys,
+            ShowSearchFromBarcode, ActiveOfferPrice, NoOfItemsPerLine, ActiveSalesPoints, CurancyPointCount, PointValue, ShownGroupInSalesInvoice, ActivePointFromItems, ActivePointFromTolals,
+            CheckSysDate, StartTime, EndTime, ShowQtyBtns, AutoBackup, ToTimeDate, ActiveBarcode, PrintHoldBuissnes, PrintInClose, PerformaPrintingType, SplitCustomerOrder, CloseInvoiceTableOrOrder, ActivePrinters, ActiveScreens, SaveSalePrice, TakeAwayBtn, DeliveryBtn, PrintTowCopys, TagPrinterName, ReturnInvoiceByCasheir, PrintInvoiceValue, PrintShortReportInCloseCash, PrintShilfTagType, ActiveEnter, bckAccPath, OrderInformationResolution, PointTransferingServer, AskNoOfVistors, PrintShortFirstReportInCloseCash, FormatDecimals)
+    End Function
     Public Sub PostData(ByRef dt As DataTable, _ConstrServer As String)
         Dim post As New APIProject.ClsPosting
         Dim Response As Object = Nothing
@@ -1868,14 +1882,7 @@ Public Class frm_Login
             End Try
             Try
                 EncryptPwd()
-                If (User.FillSettingsOfProgram(DeleteHoldPassword, LetterInTheHold, PricesOfItemPreTax, TypeOfSystemIsRestaurant, ValueOfTaxInGeneral,
-                    DeliveryValue, MaxPerOfDiscountInGeneral, sOpenCashPassword, DisplayCustomerScreen, DisplayCustomerScreenPositionX, DisplayCustomerScreenPositionY,
-                    CashPriterName, OpenCashType, AllowOpenCash, EnableCustomerDisplayCOM1, DisplayMessagesMethod, EffectivenessCheckVersion, bckShowMsg, bckPass, bckPath,
-                    GSShowPurch, DiscountOnCombo, PassDiscountOnCombo, ChangeSalePrice, PassChangeSalePrice, ComboDiscountRate, ReplaceP1P2, ShowPrice2ItemCard, HideCurrQtyAndDiff, PrintHoldBuissnes,
-                    ChangeItemQty, ValidDate, CalDelValWithSalesReport, CalDelCostWithSalesReport, ComName, SalePriceType, DeliveryTaxPer, FlavoreTaxPer, DeliveryCostTaxPer,
-                    ShowOrderSecreen, OrderXPosition, OrderYPosition, DirectPrintToA4, A4PrinterName, ShowScaleItems, ReturnNoDays, ReturnFromInvoice, NoOfInvoiceCopys,
-                    ShowSearchFromBarcode, ActiveOfferPrice, NoOfItemsPerLine, ActiveSalesPoints, CurancyPointCount, PointValue, ShownGroupInSalesInvoice, ActivePointFromItems, ActivePointFromTolals,
-                    CheckSysDate, StartTime, EndTime, ShowQtyBtns, AutoBackup, ToTimeDate, ActiveBarcode, PrintHoldBuissnes, PrintInClose, PerformaPrintingType, SplitCustomerOrder, CloseInvoiceTableOrOrder, ActivePrinters, ActiveScreens, SaveSalePrice, TakeAwayBtn, DeliveryBtn, PrintTowCopys, TagPrinterName, ReturnInvoiceByCasheir, PrintInvoiceValue, PrintShortReportInCloseCash, PrintShilfTagType, ActiveEnter, bckAccPath, OrderInformationResolution, PointTransferingServer, AskNoOfVistors, PrintShortFirstReportInCloseCash, FormatDecimals)) Then
+                If ReadSettingsOfProgram() Then
 
                     If Tos = "1" Then
                         cmdUsersName.DataSource = User.GetAll_CasherInformations(LocalBranchNo, CompID).Tables(0)
