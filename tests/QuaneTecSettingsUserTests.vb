@@ -72,6 +72,16 @@ Public Class QuaneTecSettingsUserTests
         Assert.Equal("0.25", CType(POSDataAccess.ProgramSettingsDataAcces.GetAllSettings(1, 1, 1), String())(139))
     End Sub
 
+    ' A new database's settings screen shows the settings that it reads after the points tab's
+    ' RB_ByQty (setting 222): the waiting tab's start number and the General tab's decimals.
+    <Fact>
+    Public Sub NewDatabasesSettingsScreenShowsTheTabsAfterThePointsTab()
+        OnSettings(Sub(settings)
+                       Assert.Equal("1000", settings.txtStartBlack.Text)
+                       Assert.Equal(0, settings.cmdDeceimalPlaces.SelectedIndex)
+                   End Sub)
+    End Sub
+
     ' With points active, a point value of 0 (the sale screen divides by it) is not saved.
     <Fact>
     Public Sub ActivePointsAreNotSavedWithAZeroPointValue()
