@@ -78,6 +78,34 @@ Public Class QuaneTecSettingsCardsTests
         GC.WaitForPendingFinalizers()
     End Sub
 
+    ' Order screens switched on (setting 164) while the main window was open are on when the login
+    ' shows again, so that its next login opens them and the sales screen sends them its orders.
+    <Fact>
+    Public Sub LoginShownAgainReadsTheOrderScreensSwitchedOnMeanwhile()
+        Dim screensOn = db.Scalar("SELECT Status FROM SettingsProgram WHERE ID = 164 AND PointNumber = 1").ToString()
+        Try
+            Screens.OnSta(Sub()
+                              Dim closer As New System.Windows.Forms.Timer With {.Interval = 200}
+                              AddHandler closer.Tick, Sub() Application.OpenForms.Cast(Of Form)().Where(Function(o) Not TypeOf o Is frm_Login AndAlso o.Modal).ToList().ForEach(Sub(f) f.Close())
+                              closer.Start()
+                              Using login As New frm_Login
+                                  login.Show()
+                                  closer.Stop()
+                                  login.Hide()
+                                  db.Scalar("UPDATE SettingsProgram SET Status = '1' WHERE ID = 164")
+                                  login.Show()
+                                  Assert.True(modGame.ActiveScreens)
+                              End Using
+                          End Sub)
+        Finally
+            db.Scalar("UPDATE SettingsProgram SET Status = '" & screensOn & "' WHERE ID = 164")
+            modGame.ActiveScreens = (screensOn = "1")
+        End Try
+        ' The login leaves a reader of pos.txt open, which the next tests write.
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
+    End Sub
+
     ' A refused backup's message, and a sentence as long as an agent's contact line, fit whole in
     ' the message box's text.
     <Fact>
