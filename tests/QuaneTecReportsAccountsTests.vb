@@ -101,4 +101,19 @@ Public Class QuaneTecReportsAccountsTests
         trans.TransVoucher(3001, Date.Today, 12.5, 1, 1, "210103001", "", "Flour ", "", 1, 1)
         Assert.Equal(12.5, CDbl(db.Scalar("SELECT Credit FROM Acc_Tran_day WHERE Vo_no = 3001 AND VoutcherTypeNo = 3 AND AccountDetailNO = '1101'")), 3)
     End Sub
+
+    ' The accounting settings open with the accounts saved there, and saving them again keeps them.
+    <Fact>
+    Public Sub AccountSettingsShowTheSavedAccountsAndSaveThemAgain()
+        db.Scalar("UPDATE SettingAccount SET PurchaseAccount = 5101, Suppliers = 2101 WHERE BranchNo = 1")
+        Screens.OnSta(Sub()
+                          Using frm As New AccountSetting
+                              frm.Show()
+                              Assert.Equal("5101", frm.cmb_Purchase.SelectedValue)
+                              Screens.WhenOpen(Of frm_Msg)(Sub(m) m.Close())
+                              frm.btnSaveAccInteg.PerformClick()
+                          End Using
+                      End Sub)
+        Assert.Equal(2101, CInt(db.Scalar("SELECT Suppliers FROM SettingAccount WHERE BranchNo = 1")))
+    End Sub
 End Class

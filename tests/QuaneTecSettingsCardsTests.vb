@@ -135,6 +135,33 @@ Public Class QuaneTecSettingsCardsTests
         Assert.Equal(7.5, CDbl(db.Scalar("SELECT Cust_Group_Discount FROM CustomersGroups WHERE Cust_Group_ID = 2824")))
     End Sub
 
+    ' A contract group of status 2 chosen on its card shows its status, and its update is saved.
+    <Fact>
+    Public Sub ContractGroupOfStatusTwoShowsItsStatusAndSavesItsUpdate()
+        db.Scalar("INSERT INTO ContractGroups (Cust_Group_ID, Cust_Group_Name, Cust_Group_NameEng, Cust_Group_Status, Cust_Group_Discount) VALUES (3602, N'Tenants', N'Tenants', 2, 0)")
+        ' The name box's focus picks the second keyboard language, which this machine lacks: the
+        ' message's exception is reported, as the program's application framework does, not an exit.
+        Dim report As Threading.ThreadExceptionEventHandler = Sub(s, e) Console.WriteLine(e.Exception.Message)
+        AddHandler Application.ThreadException, report
+        Try
+            OnSta(Sub()
+                      Using card As New frm_ContractGroup
+                          card.Show()
+                          card.TreeCustomerGroup.SelectedNode = card.TreeCustomerGroup.Nodes(0).Nodes.Cast(Of TreeNode)().First(Function(n) CInt(n.Tag) = 3602)
+                          Assert.Equal(2, CInt(card.cmbCustGstatus.SelectedValue))
+                          card.btn_StripUpdate.PerformClick()
+                          card.txtGroupDiscount.Text = "4"
+                          AnswerYes()
+                          WhenOpen(Of frm_Msg)(Sub(m) m.Close())
+                          card.btn_StripSave.PerformClick()
+                      End Using
+                  End Sub)
+        Finally
+            RemoveHandler Application.ThreadException, report
+        End Try
+        Assert.Equal(4.0, CDbl(db.Scalar("SELECT Cust_Group_Discount FROM ContractGroups WHERE Cust_Group_ID = 3602")))
+    End Sub
+
     ' Two images in the Images folder show in their own buttons' boxes on the settings' image tab.
     <Fact>
     Public Sub ImagesShowInTheirOwnBoxesOnTheImageTab()

@@ -31,4 +31,16 @@ Public Class ValroNexTests
         Assert.Equal(40.5, CDbl(db.Scalar("SELECT Debt FROM Acc_Tran_day WHERE Vo_no = 81 AND VoutcherTypeNo = 3 AND AccountDetailNO = '210100081'")), 3)
     End Sub
 
+    ' A purchase saved as the purchase screen saves it, with no tax-free card (NULL), is posted
+    ' with its cash, tax and purchase lines under the purchases' voucher type.
+    <Fact>
+    Public Sub PurchaseSavedWithNoTaxFreeCardIsPostedWithItsThreeLines()
+        Assert.True(PurchaseDataAccess.AddNew_MasterPurchase(1, 1, 1, 1, 1, 1, 7, 1, 1, -1, -1, -1, 1, 11.6, 0, "P-36", "", False, New DataTable, False, 3601, 0, False, Date.Today, 0, True, 1, 1))
+        db.Scalar("INSERT INTO SlavePurchase (Purchase_No, Item_Barcode, Qty, Item_Cost, Tax_Per, Discount_Per, CompID, BranchID) VALUES (3601, N'3601', 4, 2.5, 16, 0, 1, 1)")
+        Assert.True(New ValroNex.Transaction(SharedModule.ConStr(False), Nothing).TransactionVoucherBtweenDate(3601, 1, 1))
+        Dim lines = "FROM Acc_Tran_day WHERE Vo_no = 3601 AND VoutcherTypeNo = (SELECT TOP 1 VtP FROM SettingAccount)"
+        Assert.Equal(3, CInt(db.Scalar("SELECT COUNT(*) " & lines)))
+        Assert.Equal(1.6, CDbl(db.Scalar("SELECT Debt " & lines & " AND TranNumber = 1")), 3)
+    End Sub
+
 End Class
