@@ -94,6 +94,32 @@ Public Class QuaneTecCustomerJobsTests
         Assert.Equal(1, CInt(db.Scalar("SELECT COUNT(*) FROM RentalCustomer WHERE No = 703 AND P_statuse = 1")))
     End Sub
 
+    ' Two tenants added by the rental screen's New customer get two numbers, each the next that the
+    ' customer window proposes, and the rental list shows each under its own.
+    <Fact>
+    Public Sub RentalScreensNewCustomersGetTwoNumbers()
+        db.Scalar("INSERT INTO CustomersGroups (Cust_Group_ID, Cust_Group_Name, Cust_Group_NameEng, Cust_Group_Status, CompID, BranchID) VALUES (3603, N'Tenants 3603', N'Tenants 3603', 1, 1, 1)")
+        Dim listed As New Dictionary(Of String, String)
+        OnSta(Sub()
+                  Using rental As New frm_Rental
+                      rental.Show()
+                      For Each tenant In {"Omar 3603", "Sara 3603"}
+                          WhenOpen(Of frm_InvoiceCustomer)(Sub(c)
+                                                               c.btn_StripNew.PerformClick()
+                                                               c.txtCustName.Text = tenant
+                                                               c.cmbCustGrp.SelectedValue = 3603
+                                                               c.btn_StripSave.PerformClick()
+                                                           End Sub)
+                          rental.Button_New.PerformClick()
+                      Next
+                      For Each row In rental.DG_Custmer.Rows.Cast(Of DataGridViewRow).Where(Function(r) r.Cells("Col_CustName").Value.ToString.EndsWith(" 3603"))
+                          listed(row.Cells("Col_No1").Value.ToString) = row.Cells("Col_CustName").Value.ToString
+                      Next
+                  End Using
+              End Sub)
+        Assert.Equal({"Omar 3603", "Sara 3603"}, listed.Values.OrderBy(Function(n) n))
+    End Sub
+
     ' The point that the wizard adds shows the main window's contracts menu.
     <Fact>
     Public Sub ContractsMenuShowsOnANewPoint()

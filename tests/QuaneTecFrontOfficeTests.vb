@@ -258,6 +258,95 @@ Public Class QuaneTecFrontOfficeTests
         Assert.Equal(id, CInt(db.Scalar("SELECT Customer_No FROM MasterInvoice m INNER JOIN SlaveInv s ON s.Inv_No = m.Invoice_No WHERE s.Item_Barcode = N'9491'")))
     End Sub
 
+    ' Shown as its dialog, as the main window's Invoice button shows it, and made the active window
+    ' as a window manager makes it, the sales screen takes a customer (which runs the discount
+    ' keypad's auto-confirm before the keypad is made active) and scans an item: no keypad stays
+    ' open in between.
+    <Fact>
+    Public Sub CustomerChosenOnTheActiveSalesDialogLeavesNoKeypadOpen()
+        db.Scalar("INSERT INTO Customers (Cust_ID, Cust_Name, Cust_Grp_No, Cust_Status_No, CompID, BranchID) VALUES (3601, N'Keypad 3601', 1, 1, 1, 1)")
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_Tax, P_Price1, P_IsActive, CompID, BranchID) VALUES (N'9361', N'9361', N'Anise', N'Anise', 1, 2, 1, 1, 1)")
+        Dim stuck As Integer, lines As Integer
+        Screens.OnSta(Sub()
+                          Using frm As New frmFrontOffice
+                              frm.dtCashier = UserData.SelectUserInformations_ByIDAndPassword(1, "1", 1, 1).Tables(0)
+                              ' A keypad still open after 3 s is counted and cancelled.
+                              Dim watch As New Windows.Forms.Timer With {.Interval = 3000, .Enabled = True}
+                              AddHandler watch.Tick, Sub() Application.OpenForms.OfType(Of frm_Discount)().ToList().ForEach(Sub(k)
+                                                                                                                          stuck += 1
+                                                                                                                          k.DialogResult = DialogResult.Cancel
+                                                                                                                      End Sub)
+                              Screens.WhenOpen(Of frmFrontOffice)(Sub(f)
+                                                                      MarkActive(f.Handle)
+                                                                      f.cmdCustumerName.SelectedValue = 3601
+                                                                      f.tbBarCode.Text = "9361"
+                                                                      f.AddProductToGVByBarcode(False)
+                                                                      lines = f.nformationOFOrdersGV.Rows.Count
+                                                                      MarkActive(IntPtr.Zero)
+                                                                      f.Close()
+                                                                  End Sub)
+                              frm.ShowDialog()
+                              watch.Dispose()
+                          End Using
+                      End Sub)
+        Assert.Equal(0, stuck)
+        Assert.Equal(1, lines)
+    End Sub
+
+    ' With points worth 0.1 (the points tab's value), a sale of 2.000 paid by the points of the
+    ' card typed on the payment screen takes 20 points off the card's 50.
+    <Fact>
+    Public Sub PointsPayASaleAtThePointsTabsValue()
+        db.Scalar("INSERT INTO Customers (Cust_ID, Cust_Name, Cust_Grp_No, Cust_Status_No, PointsCard, CityID, RegionID, CompID, BranchID) VALUES (3602, N'Points 3602', 1, 1, N'360250', 1, 1, 1, 1)")
+        db.Scalar("INSERT INTO PointCard (PointCardNo, TotalOfPoint) VALUES (N'360250', 50)")
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_Tax, P_Price1, P_IsActive, CompID, BranchID) VALUES (N'9362', N'9362', N'Sumac', N'Sumac', 1, 2, 1, 1, 1)")
+        ' The company and branch that the card is looked up in, as the login sets them.
+        POSBuissnes.PrintCrystalReport.r_CompID = 1
+        POSBuissnes.PrintCrystalReport.r_BranchID = 1
+        Dim before = modGame.PointValue
+        modGame.PointValue = "0.1"
+        Try
+            Screens.OnSta(Sub()
+                              Using frm As New frmFrontOffice
+                                  frm.dtCashier = UserData.SelectUserInformations_ByIDAndPassword(1, "1", 1, 1).Tables(0)
+                                  frm.Show()
+                                  frm.tbBarCode.Text = "9362"
+                                  frm.AddProductToGVByBarcode(False)
+                                  Screens.WhenOpen(Of frmPayment2)(Sub(p)
+                                                                       Dim card = Screens.Find(Of TextBox)(p, "txtCustomerCard")
+                                                                       card.Text = "360250"
+                                                                       Screens.CallPrivate(p, "txtCustomerCard_KeyPress", card, New KeyPressEventArgs(ChrW(Keys.Enter)))
+                                                                       Screens.Find(Of CheckBox)(p, "CB_PayPoint").Checked = True
+                                                                       Screens.Press(p, "btnDone")
+                                                                   End Sub)
+                                  frm.btn_Total.PerformClick()
+                              End Using
+                          End Sub)
+        Finally
+            modGame.PointValue = before
+        End Try
+        Assert.Equal(30.0, CDbl(db.Scalar("SELECT TotalOfPoint FROM PointCard WHERE PointCardNo = N'360250'")))
+    End Sub
+
+    ' The window that a window manager marks active (the root window's _NET_ACTIVE_WINDOW, which
+    ' Mono reads as Form.ActiveForm); Xvfb runs none. Zero marks none.
+    Private Shared Sub MarkActive(ByVal window As IntPtr)
+        Dim x11 = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUIX11")
+        Dim field = Function(n As String) x11.GetField(n, Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing)
+        SyncLock field("XlibLock")
+            XChangeProperty(CType(field("DisplayHandle"), IntPtr), CType(field("RootWindow"), IntPtr), CType(field("_NET_ACTIVE_WINDOW"), IntPtr), New IntPtr(33), 32, 0, window, 1)
+            XSync(CType(field("DisplayHandle"), IntPtr), False)
+        End SyncLock
+    End Sub
+
+    <Runtime.InteropServices.DllImport("libX11")>
+    Private Shared Function XChangeProperty(display As IntPtr, w As IntPtr, prop As IntPtr, type As IntPtr, format As Integer, mode As Integer, ByRef data As IntPtr, n As Integer) As Integer
+    End Function
+
+    <Runtime.InteropServices.DllImport("libX11")>
+    Private Shared Function XSync(display As IntPtr, discard As Boolean) As Integer
+    End Function
+
     ' The point's open-cash password is not set on a new database: the drawer button opens the
     ' drawer at once, here through the cash printer (open-cash type 1).
     <Fact>

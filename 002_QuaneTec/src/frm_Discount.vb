@@ -318,12 +318,14 @@ Public Class frm_Discount
 
         End Try
         ' Auto-confirm path. Setting the text runs the cap check first. If the value was cleared,
-        ' Done sees empty text and the form stays open. Done runs once the dialog runs: a Close
-        ' inside Load does not end ShowDialog under Mono.
+        ' Done sees empty text and the form stays open. Mono refuses Done's Close while another
+        ' dialog (the sales screen) is the active form, as it is until this one is activated: the
+        ' dialog's result, which that Close sets, ends the dialog.
         If IsLoaded = False Then
             ok.Text = Val(DiscCust)
             RB_AllItem.Checked = True
-            BeginInvoke(New Action(Sub() Button11_Click(sender, e)))
+            Button11_Click(sender, e)
+            If ok.Text.Length > 0 Then DialogResult = DialogResult.Cancel
         End If
         SharedFunction.ChangeLanguage(Me)
     End Sub
