@@ -57,31 +57,11 @@ Public Class QuaneTecSettingsCardsTests
               End Sub)
     End Sub
 
-    ' A cashier made while the main window was open is on the login's list when it shows again.
+    ' A cashier made and order screens switched on (setting 164) while the main window was open
+    ' are on the login when it shows again: the cashier on its list, the screens in its settings,
+    ' so that its next login opens them and the sales screen sends them its orders.
     <Fact>
-    Public Sub LoginShownAgainListsAUserMadeMeanwhile()
-        Screens.OnSta(Sub()
-                          Dim closer As New System.Windows.Forms.Timer With {.Interval = 200}
-                          AddHandler closer.Tick, Sub() Application.OpenForms.Cast(Of Form)().Where(Function(o) Not TypeOf o Is frm_Login AndAlso o.Modal).ToList().ForEach(Sub(f) f.Close())
-                          closer.Start()
-                          Using login As New frm_Login
-                              login.Show()
-                              closer.Stop()
-                              login.Hide()
-                              db.Scalar("INSERT INTO Users (Users_ID, User_Login_Name, User_Full_Name, User_Group_No, User_Status, Language_ID, CompID, BranchID) VALUES (2821, N'sara2821', N'Sara', 2, 1, 1, 1, 1)")
-                              login.Show()
-                              Assert.Contains("sara2821", login.cmdUsersName.Items.Cast(Of DataRowView)().Select(Function(r) r("User_Login_Name").ToString()))
-                          End Using
-                      End Sub)
-        ' The login leaves a reader of pos.txt open, which the next tests write.
-        GC.Collect()
-        GC.WaitForPendingFinalizers()
-    End Sub
-
-    ' Order screens switched on (setting 164) while the main window was open are on when the login
-    ' shows again, so that its next login opens them and the sales screen sends them its orders.
-    <Fact>
-    Public Sub LoginShownAgainReadsTheOrderScreensSwitchedOnMeanwhile()
+    Public Sub LoginShownAgainReadsTheUsersAndSettingsOfMeanwhile()
         Dim screensOn = db.Scalar("SELECT Status FROM SettingsProgram WHERE ID = 164 AND PointNumber = 1").ToString()
         Try
             Screens.OnSta(Sub()
@@ -92,8 +72,10 @@ Public Class QuaneTecSettingsCardsTests
                                   login.Show()
                                   closer.Stop()
                                   login.Hide()
+                                  db.Scalar("INSERT INTO Users (Users_ID, User_Login_Name, User_Full_Name, User_Group_No, User_Status, Language_ID, CompID, BranchID) VALUES (2821, N'sara2821', N'Sara', 2, 1, 1, 1, 1)")
                                   db.Scalar("UPDATE SettingsProgram SET Status = '1' WHERE ID = 164")
                                   login.Show()
+                                  Assert.Contains("sara2821", login.cmdUsersName.Items.Cast(Of DataRowView)().Select(Function(r) r("User_Login_Name").ToString()))
                                   Assert.True(modGame.ActiveScreens)
                               End Using
                           End Sub)
