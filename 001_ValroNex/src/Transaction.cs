@@ -702,9 +702,9 @@ namespace ValroNex
                     Acc0.Vo_no = Convert.ToInt32(Voucher);
                     Acc0.Vo_date = Convert.ToDateTime(Master.Sell_Date);
 
-                    // Total owed per line: net plus tax on the net. For example, Qty 2 at cost 50,
+                    // Total owed per line: net plus tax on the net. For example, Qty 2 bought at 50,
                     // Discount_Per 10 and Tax_Per 16 gives 100 − 10 + 16 − 1.6 = 104.4.
-                    Acc0.Credit = Slave.Sum(R => (R.Qty * R.Item_Cost) - (R.Discount_Per / 100) * R.Qty * R.Item_Cost + R.Qty * R.Item_Cost * R.Tax_Per / 100 - R.Qty * R.Item_Cost * R.Tax_Per / 100 * R.Discount_Per / 100);
+                    Acc0.Credit = Slave.Sum(R => (R.Qty * R.Sell_Price) - (R.Discount_Per / 100) * R.Qty * R.Sell_Price + R.Qty * R.Sell_Price * R.Tax_Per / 100 - R.Qty * R.Sell_Price * R.Tax_Per / 100 * R.Discount_Per / 100);
                     Acc0.Debt = 0;
                     Acc0.C_Debt = 0;
                     Acc0.C_Credit = 0;
@@ -738,7 +738,7 @@ namespace ValroNex
                         Acc.VoutcherTypeNo = Convert.ToInt32(Setting.VtP);
                         Acc.Vo_no = Convert.ToInt32(Voucher);
                         Acc.Vo_date = Convert.ToDateTime(Master.Sell_Date);
-                        Acc.Debt = Slave.Sum(R => R.Qty * R.Item_Cost * R.Tax_Per / 100 - R.Qty * R.Item_Cost * R.Tax_Per / 100 * R.Discount_Per / 100);
+                        Acc.Debt = Slave.Sum(R => R.Qty * R.Sell_Price * R.Tax_Per / 100 - R.Qty * R.Sell_Price * R.Tax_Per / 100 * R.Discount_Per / 100);
                         Acc.Credit = 0;
                         Acc.C_Debt = 0;
                         Acc.C_Credit = 0;
@@ -782,13 +782,13 @@ namespace ValroNex
                     Acc2.Vo_date = Convert.ToDateTime(Master.Sell_Date);
                     if ((Master.Tax_free_Card_No ?? "0") == "0")
                     {
-                        // Net cost only, 90 in the example. Together with the tax line (90 +
+                        // Net price only, 90 in the example. Together with the tax line (90 +
                         // 14.4), this equals the credit of 104.4.
-                        Acc2.Debt = Convert.ToDouble(Slave.Sum(R => (R.Qty * R.Item_Cost) - (R.Discount_Per / 100) * R.Qty * R.Item_Cost));
+                        Acc2.Debt = Convert.ToDouble(Slave.Sum(R => (R.Qty * R.Sell_Price) - (R.Discount_Per / 100) * R.Qty * R.Sell_Price));
                     }
                     else
                     {
-                        Acc2.Debt = Convert.ToDouble(Slave.Sum(R => (R.Qty * R.Item_Cost) - (R.Discount_Per / 100) * R.Qty * R.Item_Cost + R.Qty * R.Item_Cost * R.Tax_Per / 100 - R.Qty * R.Item_Cost * R.Tax_Per / 100 * R.Discount_Per / 100));
+                        Acc2.Debt = Convert.ToDouble(Slave.Sum(R => (R.Qty * R.Sell_Price) - (R.Discount_Per / 100) * R.Qty * R.Sell_Price + R.Qty * R.Sell_Price * R.Tax_Per / 100 - R.Qty * R.Sell_Price * R.Tax_Per / 100 * R.Discount_Per / 100));
                     }
 
                     Acc2.Credit = 0;
@@ -883,16 +883,16 @@ namespace ValroNex
 
             // The same formula as the credit posted by TransactionVoucher, so an unchanged
             // purchase matches it term for term.
-            Credit1 = SlaveInvs.Sum(R => (R.Qty * R.Item_Cost) - (R.Discount_Per / 100) * R.Qty * R.Item_Cost + R.Qty * R.Item_Cost * R.Tax_Per / 100 - R.Qty * R.Item_Cost * R.Tax_Per / 100 * R.Discount_Per / 100).Value;
+            Credit1 = SlaveInvs.Sum(R => (R.Qty * R.Sell_Price) - (R.Discount_Per / 100) * R.Qty * R.Sell_Price + R.Qty * R.Sell_Price * R.Tax_Per / 100 - R.Qty * R.Sell_Price * R.Tax_Per / 100 * R.Discount_Per / 100).Value;
 
             if (Invoice.Tax_free_Card_No == "0")
             {
-                Debit1 = Convert.ToDouble(SlaveInvs.Sum(R => (R.Qty * R.Item_Cost) - (R.Discount_Per / 100) * R.Qty * R.Item_Cost));
-                Tax = SlaveInvs.Sum(R => R.Qty * R.Item_Cost * R.Tax_Per / 100 - R.Qty * R.Item_Cost * R.Tax_Per / 100 * R.Discount_Per / 100).Value;
+                Debit1 = Convert.ToDouble(SlaveInvs.Sum(R => (R.Qty * R.Sell_Price) - (R.Discount_Per / 100) * R.Qty * R.Sell_Price));
+                Tax = SlaveInvs.Sum(R => R.Qty * R.Sell_Price * R.Tax_Per / 100 - R.Qty * R.Sell_Price * R.Tax_Per / 100 * R.Discount_Per / 100).Value;
             }
             else
             {
-                Debit1 = Convert.ToDouble(SlaveInvs.Sum(R => (R.Qty * R.Item_Cost) - (R.Discount_Per / 100) * R.Qty * R.Item_Cost + R.Qty * R.Item_Cost * R.Tax_Per / 100 - R.Qty * R.Item_Cost * R.Tax_Per / 100 * R.Discount_Per / 100));
+                Debit1 = Convert.ToDouble(SlaveInvs.Sum(R => (R.Qty * R.Sell_Price) - (R.Discount_Per / 100) * R.Qty * R.Sell_Price + R.Qty * R.Sell_Price * R.Tax_Per / 100 - R.Qty * R.Sell_Price * R.Tax_Per / 100 * R.Discount_Per / 100));
             }
 
 
@@ -1105,7 +1105,7 @@ namespace ValroNex
                     Acc0.Vo_no = Convert.ToInt32(Voucher);
                     Acc0.Vo_date = Convert.ToDateTime(Master.Sell_Date);
 
-                    Acc0.Credit = Slave.Sum(R => (R.Qty * R.Item_Cost) - (R.Discount_Per / 100) * R.Qty * R.Item_Cost + R.Qty * R.Item_Cost * R.Tax_Per / 100 - R.Qty * R.Item_Cost * R.Tax_Per / 100 * R.Discount_Per / 100);
+                    Acc0.Credit = Slave.Sum(R => (R.Qty * R.Sell_Price) - (R.Discount_Per / 100) * R.Qty * R.Sell_Price + R.Qty * R.Sell_Price * R.Tax_Per / 100 - R.Qty * R.Sell_Price * R.Tax_Per / 100 * R.Discount_Per / 100);
                     Acc0.Debt = 0;
                     Acc0.C_Debt = 0;
                     Acc0.C_Credit = 0;
@@ -1138,7 +1138,7 @@ namespace ValroNex
                         Acc.VoutcherTypeNo = Convert.ToInt32(Setting.VtP);
                         Acc.Vo_no = Convert.ToInt32(Voucher);
                         Acc.Vo_date = Convert.ToDateTime(Master.Sell_Date);
-                        Acc.Debt = Slave.Sum(R => R.Qty * R.Item_Cost * R.Tax_Per / 100 - R.Qty * R.Item_Cost * R.Tax_Per / 100 * R.Discount_Per / 100);
+                        Acc.Debt = Slave.Sum(R => R.Qty * R.Sell_Price * R.Tax_Per / 100 - R.Qty * R.Sell_Price * R.Tax_Per / 100 * R.Discount_Per / 100);
                         Acc.Credit = 0;
                         Acc.C_Debt = 0;
                         Acc.C_Credit = 0;
@@ -1180,11 +1180,11 @@ namespace ValroNex
                     Acc2.Vo_date = Convert.ToDateTime(Master.Sell_Date);
                     if ((Master.Tax_free_Card_No ?? "0") == "0")
                     {
-                        Acc2.Debt = Convert.ToDouble(Slave.Sum(R => (R.Qty * R.Item_Cost) - (R.Discount_Per / 100) * R.Qty * R.Item_Cost));
+                        Acc2.Debt = Convert.ToDouble(Slave.Sum(R => (R.Qty * R.Sell_Price) - (R.Discount_Per / 100) * R.Qty * R.Sell_Price));
                     }
                     else
                     {
-                        Acc2.Debt = Convert.ToDouble(Slave.Sum(R => (R.Qty * R.Item_Cost) - (R.Discount_Per / 100) * R.Qty * R.Item_Cost + R.Qty * R.Item_Cost * R.Tax_Per / 100 - R.Qty * R.Item_Cost * R.Tax_Per / 100 * R.Discount_Per / 100));
+                        Acc2.Debt = Convert.ToDouble(Slave.Sum(R => (R.Qty * R.Sell_Price) - (R.Discount_Per / 100) * R.Qty * R.Sell_Price + R.Qty * R.Sell_Price * R.Tax_Per / 100 - R.Qty * R.Sell_Price * R.Tax_Per / 100 * R.Discount_Per / 100));
                     }
 
                     Acc2.Credit = 0;

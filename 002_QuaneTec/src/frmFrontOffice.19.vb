@@ -531,7 +531,9 @@ Partial Public Class frmFrontOffice
                     Case 8
                         Dim frmDispatch As New Frm_Dispatch
                         ' Dispatch is opened modeless, so the register stays usable while it is
-                        ' open, and owned by it, so that it shows over it.
+                        ' open, and owned by it and on top, so that it shows over it and takes the
+                        ' mouse: Mono hands the activation back to the sales screen, a dialog.
+                        frmDispatch.TopMost = True
                         frmDispatch.Show(Me)
                     Case 9
                         Dim PrChecker As New Frm_PriceChecker

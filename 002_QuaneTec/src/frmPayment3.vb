@@ -49,7 +49,8 @@ Public Class frmPayment3
         dtPay.Columns.Add("ID", GetType(Integer))
         dtPay.Columns.Add("Name", GetType(String))
         dtPay.Rows.Add(1, ChangeMessages("Cash"))
-        dtPay.Rows.Add(2, ChangeMessages("Credit"))
+        ' A credit purchase is type 7, as the supplier's statement and credit queries read it.
+        dtPay.Rows.Add(7, ChangeMessages("Credit"))
         cmbPayType.DisplayMember = "Name"
         cmbPayType.ValueMember = "ID"
         cmbPayType.DataSource = dtPay

@@ -12,12 +12,13 @@ Partial Public Class frm_Customer
 
     ''' <summary>
     ''' Gives the typed points to the customer's points card (the button is enabled for managers
-    ''' only), added to what the card already holds.
+    ''' only), added to what the card already holds and registered in the card's history.
     ''' </summary>
     Private Sub btn_CustGivePoint_Click(sender As Object, e As EventArgs) Handles btn_CustGivePoint.Click
         If tbPointCardAsVisaNumber.Text.Trim = "" OrElse Val(txtGivePoints.Text) = 0 Then Exit Sub
         Dim card As New ClsSysPoints With {.PointCardNo = tbPointCardAsVisaNumber.Text.Trim, .NewPointsValue = Val(txtGivePoints.Text)}
         If card.Give_Points() Then
+            Customer.RigesterTranscionsPointsForCustomer(card.PointCardNo, card.NewPointsValue, "Given Points", 0, My.Settings.UserId, CompID, LocalBranchNo, CSModule.GetPos)
             txtGivePoints.Clear()
             Call New frm_Msg(ChangeMessages("SavedSuccessfully"), False, 0).ShowDialog()
         End If

@@ -36,7 +36,17 @@ Public Class frm_PaymentVoucher
         End If
         Dim PymntType As Integer = If(txtCheckNo.Text.Trim = "", 1, 2)
         PaymentVoucher.AddPymntVouch(Val(txtPaymentVouchNo.Text), dtpDate.Value, cmbSupplier.SelectedValue, Val(txtValue.Text), txtStatment.Text, PymntType, 0, 0, txtCheckNo.Text.Trim, dtpCheckDate.Value, False, False, True, Date.Now, My.Settings.UserId)
-        DialogResult = DialogResult.OK
+        ' The purchase screen's dialog closes; the menu's window confirms and goes on to the next
+        ' number.
+        If Modal Then
+            DialogResult = DialogResult.OK
+            Exit Sub
+        End If
+        Call New frm_Msg(ChangeMessages("SavedSuccessfully"), False, 0).ShowDialog()
+        txtPaymentVouchNo.Text = PaymentVoucher.GetLastSrl_PaymentVoucher(False) + 1
+        txtValue.Clear()
+        txtStatment.Clear()
+        txtCheckNo.Clear()
     End Sub
 
     Private Sub btn_Close_Click(sender As Object, e As EventArgs) Handles btn_Close.Click
