@@ -37,6 +37,50 @@ Public Class QuaneTecCustomerCardTests
         Assert.Equal("", POSDataAccess.SharedModule.BranchIPAddress)
     End Sub
 
+    ' Points given on the card (by a manager) are in the card's points history with its total.
+    <Fact>
+    Public Sub GivenPointsAreInTheCardsHistory()
+        db.Scalar("INSERT INTO PointCard (PointCardNo, TotalOfPoint) VALUES (N'PC3904', 0)")
+        Dim listed As String = Nothing, user = variables.UserName
+        variables.UserName = "admin"
+        ' The points tab's rates (settings 139 and 208), which the history reads.
+        db.Scalar("UPDATE SettingsProgram SET Status = '1' WHERE ID IN (139, 208)")
+        OnSta(Sub()
+                  Using card As New frm_Customer(False, False)
+                      card.Show()
+                      card.tbPointCardAsVisaNumber.Text = "PC3904"
+                      card.txtGivePoints.Text = "50"
+                      WhenOpen(Of frm_Msg)(Sub(m) m.Close())
+                      card.btn_CustGivePoint.PerformClick()
+                      WhenOpen(Of Frm_HistoryPoints)(Sub(h)
+                                                         listed = h.TotalPointCount.Text
+                                                         h.Close()
+                                                     End Sub)
+                      card.btn_HistoryPoints.PerformClick()
+                  End Using
+              End Sub)
+        variables.UserName = user
+        db.Scalar("UPDATE SettingsProgram SET Status = '0' WHERE ID IN (139, 208)")
+        Assert.Equal(50.0, CDbl(db.Scalar("SELECT TotalOfPoint FROM PointCard WHERE PointCardNo = N'PC3904'")))
+        Assert.Equal(50.0, Val(listed))
+    End Sub
+
+    ' The card opens centred on the screen each time, not moved on from where the last one opened.
+    <Fact>
+    Public Sub CardOpensCentredEachTime()
+        Dim offCentre As New List(Of Point)
+        OnSta(Sub()
+                  For i = 1 To 3
+                      Using card As New frm_Customer(False, False)
+                          card.Show()
+                          Dim area = Screen.FromControl(card).WorkingArea
+                          offCentre.Add(New Point(card.Left + card.Width \ 2 - (area.Left + area.Width \ 2), card.Top + card.Height \ 2 - (area.Top + area.Height \ 2)))
+                      End Using
+                  Next
+              End Sub)
+        Assert.All(offCentre, Sub(p) Assert.True(Math.Abs(p.X) <= 1 AndAlso Math.Abs(p.Y) <= 1, p.ToString()))
+    End Sub
+
     ' A customer saved on the card with a city and one of its regions is found again by part of its
     ' name (the card's search) and shown with them, and changed.
     <Fact>

@@ -47,6 +47,34 @@ Public Class QuaneTecMainMenuTests
                       End Sub)
     End Sub
 
+    ' A supplier payment from the menu is confirmed and the window goes on to the next number, so
+    ' that a second payment is a voucher of its own.
+    <Fact>
+    Public Sub SupplierPaymentFromTheMenuGoesOnToTheNextNumber()
+        db.Scalar("INSERT INTO Suppliers (Sup_ID, Sup_Name, CompID, BranchID) VALUES (3903, N'Grain 3903', 1, 1)")
+        Dim confirmed = 0
+        Screens.OnSta(Sub()
+                          Using main As New MainForm("")
+                              main.dtAdministratorInformation = User.GetUserInformations_ByIDAndPassword(1, "1", 1, 1).Tables(0)
+                              main.Show()
+                              main.تسديدذمةموردToolStripMenuItem.PerformClick()
+                              Dim voucher = main.MdiChildren.OfType(Of frm_PaymentVoucher)().Single()
+                              For Each value In {"10.5", "4"}
+                                  voucher.cmbSupplier.SelectedValue = 3903
+                                  voucher.txtValue.Text = value
+                                  Screens.WhenOpen(Of frm_Msg)(Sub(m)
+                                                                   confirmed += 1
+                                                                   m.Close()
+                                                               End Sub)
+                                  voucher.btn_Save.PerformClick()
+                              Next
+                              Assert.True(voucher.Visible)
+                          End Using
+                      End Sub)
+        Assert.Equal(2, confirmed)
+        Assert.Equal(2, CInt(db.Scalar("SELECT COUNT(DISTINCT Pymnt_Vouch_ID) FROM Payment_Vouchers WHERE Paid_To = 3903")))
+    End Sub
+
     ' The waiting report of the main menu lists the day's held orders, with the held order's total.
     <Fact>
     Public Sub WaitingReportListsTheHeldOrders()

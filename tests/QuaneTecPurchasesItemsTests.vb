@@ -31,6 +31,9 @@ Public Class QuaneTecPurchasesItemsTests
         Press(k, number.Select(Function(c) If(c = "."c, "btn_Point", "button" & c)).Concat({"done"}).ToArray())
     End Sub
 
+    ' The payment window's cash (1) or credit (7) for the next purchase saved.
+    Private payType As Integer = 1
+
     ' A voucher of the purchase screen (1 purchase, 5 return, 6 order) for the supplier, each line's
     ' quantity and price typed on the keypad from the grid, closed on the payment window.
     Private Sub SavePurchase(ByVal voucher As Integer, ByVal supplier As Integer, ParamArray lines As String())
@@ -52,6 +55,7 @@ Public Class QuaneTecPurchasesItemsTests
                       Next
                       WhenOpen(Of frmPayment3)(Sub(p)
                                                    p.cmbVoucherType.SelectedValue = voucher
+                                                   p.cmbPayType.SelectedValue = payType
                                                    p.btn_Done.PerformClick()
                                                End Sub)
                       frm.btnTotal.PerformClick()
@@ -96,6 +100,45 @@ Public Class QuaneTecPurchasesItemsTests
               End Sub)
         Assert.Contains("| 3202001 | Item 3202001 | 5 | 2.5 | 0 | 0 | 0 |  | 12.5 | 12.5", printed)
         Assert.Contains("| 3202002 | Item 3202002 | 10 | 3 | 0 | 0 | 0 |  | 30 | 30", printed)
+    End Sub
+
+    ' A purchase is posted to accounting (the settings' accounting page) at the price bought, not
+    ' at the item's cost before it: 2 at 13.75 of an item that cost 1 is 27.50.
+    <Fact>
+    Public Sub PurchaseIsPostedAtThePriceBought()
+        Items(3208, "3208001")
+        db.Scalar("INSERT INTO Suppliers (Sup_ID, Sup_Name, CompID, BranchID) VALUES (3208, N'Bakery 3208', 1, 1)")
+        SavePurchase(1, 3208, "3208001 2 13.75")
+        Dim purchase = CInt(db.Scalar("SELECT MAX(Purchase_No) FROM MasterPurchase WHERE Supplier_No = 3208"))
+        Assert.True(New ValroNex.Transaction(POSDataAccess.SharedModule.ConStr(False), Nothing).TransactionVoucherBtweenDate(purchase, 1, 1))
+        Dim lines = "FROM Acc_Tran_day WHERE Vo_no = " & purchase & " AND VoutcherTypeNo = (SELECT TOP 1 VtP FROM SettingAccount)"
+        Assert.Equal(27.5, CDbl(db.Scalar("SELECT SUM(Credit) " & lines)), 3)
+        Assert.Equal(27.5, CDbl(db.Scalar("SELECT SUM(Debt) " & lines)), 3)
+    End Sub
+
+    ' A purchase on credit is owed on the supplier's statement screen: 27.50 less two payments of
+    ' 10.50 leaves 6.50.
+    <Fact>
+    Public Sub CreditPurchaseIsOwedOnTheSupplierStatementScreen()
+        Items(3209, "3209001")
+        db.Scalar("INSERT INTO Suppliers (Sup_ID, Sup_Name, CompID, BranchID) VALUES (3209, N'Farm 3209', 1, 1)")
+        payType = 7
+        SavePurchase(1, 3209, "3209001 2 13.75")
+        For i = 1 To 2
+            PaymentVoucher.AddPymntVouch(PaymentVoucher.GetLastSrl_PaymentVoucher(False) + 1, Date.Now, 3209, 10.5, "part", 1, 0, 0, "", Date.Now, False, False, True, Date.Now, 1)
+        Next
+        Dim owed As String = Nothing, credit As String = Nothing
+        OnSta(Sub()
+                  Using f As New frm_CreditSuplier
+                      f.Show()
+                      f.cmbSupplierName.SelectedValue = 3209
+                      CallPrivate(f, "CombCustomer_SelectionChangeCommitted", f.cmbSupplierName, EventArgs.Empty)
+                      credit = f.lblAllCreditAmount.Text
+                      owed = f.lblAllCAmmount.Text
+                  End Using
+              End Sub)
+        Assert.Equal(27.5, Val(credit))
+        Assert.Equal(6.5, Val(owed))
     End Sub
 
     ' A picture taken with the camera for a new item is saved with it, and the card shows it when

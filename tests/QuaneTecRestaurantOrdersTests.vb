@@ -99,10 +99,11 @@ Public Class QuaneTecRestaurantOrdersTests
     End Sub
 
     ' A pending delivery at 19:00 is one row of the dispatch list, waiting, with its driver and its
-    ' own invoice.
+    ' own invoice; the list, opened from the sales screen's settings, lies over the sales screen.
     <Fact>
     Public Sub PendingDeliveryIsOnTheDispatchListWithItsDriver()
         Item("31103", "Cola", 1)
+        Dim listed As Frm_Dispatch = Nothing, orders = 0
         Screens.OnSta(Sub()
                           Using frm = SalesScreen("31103")
                               Pay(frm, Sub(p)
@@ -110,7 +111,17 @@ Public Class QuaneTecRestaurantOrdersTests
                                            p.mtbDriver.Text = "1900"
                                        End Sub)
                           End Using
+                          Using frm = SalesScreen()
+                              variables.User_ID = 1
+                              Screens.WhenOpen(Of frm_Settings)(Sub(s) Screens.Press(s, "Btn_Dispatch"))
+                              Screens.CallPrivate(frm, "btnSettings_Click", frm.btn_Settings, EventArgs.Empty)
+                              listed = Application.OpenForms.OfType(Of Frm_Dispatch)().Single()
+                              orders = listed.gvOrders.Rows.Count
+                              Assert.True(listed.TopMost AndAlso listed.Owner Is frm)
+                              listed.Close()
+                          End Using
                       End Sub)
+        Assert.Equal(CInt(db.Scalar("SELECT COUNT(*) FROM DriverDispatch WHERE Status = 0")), orders)
         Dim sale = LastInvoice()
         Assert.Equal(1, CInt(db.Scalar("SELECT COUNT(*) FROM DriverDispatch WHERE OrderNo = N'" & sale & "'")))
         Assert.Equal("3102 Sami Haddad 0 19:00", db.Scalar("SELECT CAST(DriverID AS nvarchar) + N' ' + DriverName + N' ' + CAST(Status AS nvarchar) + N' ' + CONVERT(nvarchar(5), D_Time, 108) FROM DriverDispatch WHERE OrderNo = N'" & sale & "'"))

@@ -32,11 +32,12 @@ Public Class ValroNexTests
     End Sub
 
     ' A purchase saved as the purchase screen saves it, with no tax-free card (NULL), is posted
-    ' with its cash, tax and purchase lines under the purchases' voucher type.
+    ' with its cash, tax and purchase lines under the purchases' voucher type, at the price bought
+    ' (Sell_Price), not at the item's cost before it (Item_Cost).
     <Fact>
     Public Sub PurchaseSavedWithNoTaxFreeCardIsPostedWithItsThreeLines()
         Assert.True(PurchaseDataAccess.AddNew_MasterPurchase(1, 1, 1, 1, 1, 1, 7, 1, 1, -1, -1, -1, 1, 11.6, 0, "P-36", "", False, New DataTable, False, 3601, 0, False, Date.Today, 0, True, 1, 1))
-        db.Scalar("INSERT INTO SlavePurchase (Purchase_No, Item_Barcode, Qty, Item_Cost, Tax_Per, Discount_Per, CompID, BranchID) VALUES (3601, N'3601', 4, 2.5, 16, 0, 1, 1)")
+        db.Scalar("INSERT INTO SlavePurchase (Purchase_No, Item_Barcode, Qty, Item_Cost, Sell_Price, Tax_Per, Discount_Per, CompID, BranchID) VALUES (3601, N'3601', 4, 2, 2.5, 16, 0, 1, 1)")
         Assert.True(New ValroNex.Transaction(SharedModule.ConStr(False), Nothing).TransactionVoucherBtweenDate(3601, 1, 1))
         Dim lines = "FROM Acc_Tran_day WHERE Vo_no = 3601 AND VoutcherTypeNo = (SELECT TOP 1 VtP FROM SettingAccount)"
         Assert.Equal(3, CInt(db.Scalar("SELECT COUNT(*) " & lines)))
