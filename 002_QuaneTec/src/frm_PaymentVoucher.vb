@@ -35,7 +35,9 @@ Public Class frm_PaymentVoucher
             Exit Sub
         End If
         Dim PymntType As Integer = If(txtCheckNo.Text.Trim = "", 1, 2)
-        PaymentVoucher.AddPymntVouch(Val(txtPaymentVouchNo.Text), dtpDate.Value, cmbSupplier.SelectedValue, Val(txtValue.Text), txtStatment.Text, PymntType, 0, 0, txtCheckNo.Text.Trim, dtpCheckDate.Value, False, False, True, Date.Now, My.Settings.UserId)
+        ' The voucher's date is its day alone (its time is Pymnt_Time): the supplier's statement
+        ' lists a period's vouchers up to its last day's midnight.
+        PaymentVoucher.AddPymntVouch(Val(txtPaymentVouchNo.Text), dtpDate.Value.Date, cmbSupplier.SelectedValue, Val(txtValue.Text), txtStatment.Text, PymntType, 0, 0, txtCheckNo.Text.Trim, dtpCheckDate.Value, False, False, True, Date.Now, My.Settings.UserId)
         ' The purchase screen's dialog closes; the menu's window confirms and goes on to the next
         ' number.
         If Modal Then
