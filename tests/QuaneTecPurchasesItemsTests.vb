@@ -117,28 +117,34 @@ Public Class QuaneTecPurchasesItemsTests
     End Sub
 
     ' A purchase on credit is owed on the supplier's statement screen: 27.50 less two payments of
-    ' 10.50 leaves 6.50.
+    ' 10.50 made today in the payment window (as the purchase screen opens it) leaves 6.50, in all
+    ' and in today's period.
     <Fact>
     Public Sub CreditPurchaseIsOwedOnTheSupplierStatementScreen()
         Items(3209, "3209001")
         db.Scalar("INSERT INTO Suppliers (Sup_ID, Sup_Name, CompID, BranchID) VALUES (3209, N'Farm 3209', 1, 1)")
         payType = 7
         SavePurchase(1, 3209, "3209001 2 13.75")
-        For i = 1 To 2
-            PaymentVoucher.AddPymntVouch(PaymentVoucher.GetLastSrl_PaymentVoucher(False) + 1, Date.Now, 3209, 10.5, "part", 1, 0, 0, "", Date.Now, False, False, True, Date.Now, 1)
-        Next
-        Dim owed As String = Nothing, credit As String = Nothing
+        Dim owed As String = Nothing, credit As String = Nothing, owedToday As String = Nothing
         OnSta(Sub()
+                  For i = 1 To 2
+                      Using pay As New frm_PaymentVoucher(0, 3209, "", "", "10.5")
+                          WhenOpen(Of frm_PaymentVoucher)(Sub(v) v.btn_Save.PerformClick())
+                          pay.ShowDialog()
+                      End Using
+                  Next
                   Using f As New frm_CreditSuplier
                       f.Show()
                       f.cmbSupplierName.SelectedValue = 3209
                       CallPrivate(f, "CombCustomer_SelectionChangeCommitted", f.cmbSupplierName, EventArgs.Empty)
                       credit = f.lblAllCreditAmount.Text
                       owed = f.lblAllCAmmount.Text
+                      owedToday = f.lblCAmmount.Text
                   End Using
               End Sub)
         Assert.Equal(27.5, Val(credit))
         Assert.Equal(6.5, Val(owed))
+        Assert.Equal(6.5, Val(owedToday))
     End Sub
 
     ' A picture taken with the camera for a new item is saved with it, and the card shows it when
