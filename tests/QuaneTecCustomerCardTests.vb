@@ -45,22 +45,25 @@ Public Class QuaneTecCustomerCardTests
         variables.UserName = "admin"
         ' The points tab's rates (settings 139 and 208), which the history reads.
         db.Scalar("UPDATE SettingsProgram SET Status = '1' WHERE ID IN (139, 208)")
-        OnSta(Sub()
-                  Using card As New frm_Customer(False, False)
-                      card.Show()
-                      card.tbPointCardAsVisaNumber.Text = "PC3904"
-                      card.txtGivePoints.Text = "50"
-                      WhenOpen(Of frm_Msg)(Sub(m) m.Close())
-                      card.btn_CustGivePoint.PerformClick()
-                      WhenOpen(Of Frm_HistoryPoints)(Sub(h)
-                                                         listed = h.TotalPointCount.Text
-                                                         h.Close()
-                                                     End Sub)
-                      card.btn_HistoryPoints.PerformClick()
-                  End Using
-              End Sub)
-        variables.UserName = user
-        db.Scalar("UPDATE SettingsProgram SET Status = '0' WHERE ID IN (139, 208)")
+        Try
+            OnSta(Sub()
+                      Using card As New frm_Customer(False, False)
+                          card.Show()
+                          card.tbPointCardAsVisaNumber.Text = "PC3904"
+                          card.txtGivePoints.Text = "50"
+                          WhenOpen(Of frm_Msg)(Sub(m) m.Close())
+                          card.btn_CustGivePoint.PerformClick()
+                          WhenOpen(Of Frm_HistoryPoints)(Sub(h)
+                                                             listed = h.TotalPointCount.Text
+                                                             h.Close()
+                                                         End Sub)
+                          card.btn_HistoryPoints.PerformClick()
+                      End Using
+                  End Sub)
+        Finally
+            variables.UserName = user
+            db.Scalar("UPDATE SettingsProgram SET Status = '0' WHERE ID IN (139, 208)")
+        End Try
         Assert.Equal(50.0, CDbl(db.Scalar("SELECT TotalOfPoint FROM PointCard WHERE PointCardNo = N'PC3904'")))
         Assert.Equal(50.0, Val(listed))
     End Sub
