@@ -28,6 +28,7 @@ Partial Class Frm_Dispatch
         Me.cmbDrivers = New System.Windows.Forms.ComboBox()
         Me.btnAssign = New System.Windows.Forms.Button()
         Me.gvDrivers = New System.Windows.Forms.DataGridView()
+        Me.btn_Add = New System.Windows.Forms.Button()
         Me.btn_Refresh = New System.Windows.Forms.Button()
         Me.btn_Close = New System.Windows.Forms.Button()
         Me.SuspendLayout()
@@ -85,6 +86,15 @@ Partial Class Frm_Dispatch
         Me.gvDrivers.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.gvDrivers.Name = "gvDrivers"
         '
+        'btn_Add
+        '
+        Me.btn_Add.Font = New System.Drawing.Font("Tahoma", 10.0!)
+        Me.btn_Add.Location = New System.Drawing.Point(480, 376)
+        Me.btn_Add.Size = New System.Drawing.Size(100, 35)
+        Me.btn_Add.Text = "Add"
+        Me.btn_Add.UseVisualStyleBackColor = True
+        Me.btn_Add.Name = "btn_Add"
+        '
         'btn_Refresh
         '
         Me.btn_Refresh.Font = New System.Drawing.Font("Tahoma", 10.0!)
@@ -116,6 +126,7 @@ Partial Class Frm_Dispatch
         Me.CancelButton = Me.btn_Close
         Me.Controls.Add(Me.btn_Close)
         Me.Controls.Add(Me.btn_Refresh)
+        Me.Controls.Add(Me.btn_Add)
         Me.Controls.Add(Me.gvDrivers)
         Me.Controls.Add(Me.btnAssign)
         Me.Controls.Add(Me.cmbDrivers)
@@ -134,6 +145,7 @@ Partial Class Frm_Dispatch
     Friend WithEvents cmbDrivers As System.Windows.Forms.ComboBox
     Friend WithEvents btnAssign As System.Windows.Forms.Button
     Friend WithEvents gvDrivers As System.Windows.Forms.DataGridView
+    Friend WithEvents btn_Add As System.Windows.Forms.Button
     Friend WithEvents btn_Refresh As System.Windows.Forms.Button
     Friend WithEvents btn_Close As System.Windows.Forms.Button
 End Class

@@ -61,6 +61,24 @@ Public Class Frm_Dispatch
         FillData()
     End Sub
 
+    ''' <summary>
+    ''' Adds a driver to the store's drivers: the drivers in and out are left out of the choice.
+    ''' </summary>
+    Private Sub btn_Add_Click(sender As Object, e As EventArgs) Handles btn_Add.Click
+        Using frm As New Frm_AddDrivers
+            frm.DtDrivers = cmbDrivers.DataSource
+            frm.DtOut = gvDrivers.DataSource
+            If frm.ShowDialog() = DialogResult.OK Then FillData()
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' A dialog disables the other windows while it is open: the list leaves the top to it then.
+    ''' </summary>
+    Private Sub Frm_Dispatch_EnabledChanged(sender As Object, e As EventArgs) Handles Me.EnabledChanged
+        TopMost = Enabled
+    End Sub
+
     Private Sub btn_Refresh_Click(sender As Object, e As EventArgs) Handles btn_Refresh.Click
         FillData()
     End Sub

@@ -254,7 +254,8 @@ Partial Public Class frmPayment2
 
     End Sub
     Private Sub frmPayment2_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        If e.CloseReason = CloseReason.UserClosing Then
+        ' Mono gives UserClosing for a close by the dialog's result too: a paid sale is not kept.
+        If e.CloseReason = CloseReason.UserClosing AndAlso DialogResult <> DialogResult.OK Then
             frmFrontOffice.CmdCustomerIndexProcessing = True
         End If
         ' IsExit is left unchanged when FlagCust is 1.
@@ -397,7 +398,7 @@ Partial Public Class frmPayment2
                 Drivertime = mtbDriver.Text
             End If
             bIsDoneAndSave = True
-            Me.Close()
+            DialogResult = DialogResult.OK
         Else
             Console.Beep()
             Dim Tmsg As New frm_Msg("Please Enter correct Paid Value", False, 0)

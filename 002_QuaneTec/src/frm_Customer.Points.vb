@@ -20,6 +20,7 @@ Partial Public Class frm_Customer
         If card.Give_Points() Then
             Customer.RigesterTranscionsPointsForCustomer(card.PointCardNo, card.NewPointsValue, "Given Points", 0, My.Settings.UserId, CompID, LocalBranchNo, CSModule.GetPos)
             txtGivePoints.Clear()
+            GetCustomerPoint()
             Call New frm_Msg(ChangeMessages("SavedSuccessfully"), False, 0).ShowDialog()
         End If
     End Sub

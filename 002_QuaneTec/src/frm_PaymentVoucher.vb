@@ -14,7 +14,7 @@ Public Class frm_PaymentVoucher
         nSupplierNo = SupplierNo
         sDueDate = DateDayCount
         txtValue.Text = NetValue
-        txtStatment.Text = TransNo & " / " & SupplierInvNo
+        If TransNo > 0 Then txtStatment.Text = TransNo & " / " & SupplierInvNo
     End Sub
 
     Private Sub frmPaymentVoucher_Load(sender As Object, e As EventArgs) Handles MyBase.Load
