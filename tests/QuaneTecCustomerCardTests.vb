@@ -41,10 +41,11 @@ Public Class QuaneTecCustomerCardTests
     <Fact>
     Public Sub GivenPointsAreInTheCardsHistory()
         db.Scalar("INSERT INTO PointCard (PointCardNo, TotalOfPoint) VALUES (N'PC3904', 0)")
-        Dim listed As String = Nothing, user = variables.UserName
+        db.Scalar("INSERT INTO Customers (Cust_ID, Cust_Name, Cust_Grp_No, Cust_Status_No, PointsCard, CompID, BranchID) VALUES (3904, N'Points 3904', 1, 1, N'PC3904', 1, 1)")
+        Dim listed As String = Nothing, balance As String = Nothing, user = variables.UserName
         variables.UserName = "admin"
-        ' The points tab's rates (settings 139 and 208), which the history reads.
-        db.Scalar("UPDATE SettingsProgram SET Status = '1' WHERE ID IN (139, 208)")
+        ' The points tab's rates (settings 139, 140 and 208), which the history and the balance read.
+        db.Scalar("UPDATE SettingsProgram SET Status = '1' WHERE ID IN (139, 140, 208)")
         Try
             OnSta(Sub()
                       Using card As New frm_Customer(False, False)
@@ -53,6 +54,7 @@ Public Class QuaneTecCustomerCardTests
                           card.txtGivePoints.Text = "50"
                           WhenOpen(Of frm_Msg)(Sub(m) m.Close())
                           card.btn_CustGivePoint.PerformClick()
+                          balance = card.lblPointValue.Text
                           WhenOpen(Of Frm_HistoryPoints)(Sub(h)
                                                              listed = h.TotalPointCount.Text
                                                              h.Close()
@@ -62,10 +64,11 @@ Public Class QuaneTecCustomerCardTests
                   End Sub)
         Finally
             variables.UserName = user
-            db.Scalar("UPDATE SettingsProgram SET Status = '0' WHERE ID IN (139, 208)")
+            db.Scalar("UPDATE SettingsProgram SET Status = '0' WHERE ID IN (139, 140, 208)")
         End Try
         Assert.Equal(50.0, CDbl(db.Scalar("SELECT TotalOfPoint FROM PointCard WHERE PointCardNo = N'PC3904'")))
         Assert.Equal(50.0, Val(listed))
+        Assert.Equal(50.0, Val(balance))
     End Sub
 
     ' The card opens centred on the screen each time, not moved on from where the last one opened.

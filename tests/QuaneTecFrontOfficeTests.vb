@@ -231,13 +231,14 @@ Public Class QuaneTecFrontOfficeTests
 
     ' A customer numbered as the customer card numbers a new one buys on credit: the invoice is
     ' booked to that customer, not to the cash customer (the save books customer 2 as 1), and
-    ' the close cash's drawer total does not count it.
+    ' the close cash's drawer total does not count it. The next sale starts with the cash
+    ' customer; a payment window closed without paying keeps the customer.
     <Fact>
     Public Sub CreditSaleIsBookedToTheCustomer()
         Dim id = POSBuissnes.Customer.GetMaxCustID(1, 1) + 1
         db.Scalar("INSERT INTO Customers (Cust_ID, Cust_Name, Cust_Grp_No, Cust_Status_No, CompID, BranchID) VALUES (" & id & ", N'Credit Omar', 1, 1, 1, 1)")
         db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_Tax, P_Price1, P_IsActive, CompID, BranchID) VALUES (N'9491', N'9491', N'Falafel', N'Falafel', 1, 6, 1, 1, 1)")
-        Dim before As Double, after As Double
+        Dim before As Double, after As Double, nextIndex = -1, keptValue As Object = Nothing
         Screens.OnSta(Sub()
                           Using frm As New frmFrontOffice
                               frm.dtCashier = UserData.SelectUserInformations_ByIDAndPassword(1, "1", 1, 1).Tables(0)
@@ -252,9 +253,18 @@ Public Class QuaneTecFrontOfficeTests
                                                                End Sub)
                               frm.btn_Total.PerformClick()
                               after = CashBox(frm)
+                              nextIndex = frm.cmdCustumerName.SelectedIndex
+                              frm.cmdCustumerName.SelectedValue = id
+                              frm.tbBarCode.Text = "9491"
+                              frm.AddProductToGVByBarcode(False)
+                              Screens.WhenOpen(Of frmPayment2)(Sub(p) p.Close())
+                              frm.btn_Total.PerformClick()
+                              keptValue = frm.cmdCustumerName.SelectedValue
                           End Using
                       End Sub)
         Assert.Equal(before, after, 2)
+        Assert.Equal(0, nextIndex)
+        Assert.Equal(id, CInt(keptValue))
         Assert.Equal(id, CInt(db.Scalar("SELECT Customer_No FROM MasterInvoice m INNER JOIN SlaveInv s ON s.Inv_No = m.Invoice_No WHERE s.Item_Barcode = N'9491'")))
     End Sub
 

@@ -47,18 +47,20 @@ Public Class QuaneTecMainMenuTests
                       End Sub)
     End Sub
 
-    ' A supplier payment from the menu is confirmed and the window goes on to the next number, so
-    ' that a second payment is a voucher of its own.
+    ' A supplier payment from the menu, with no purchase, starts with an empty statement; it is
+    ' confirmed and the window goes on to the next number, so that a second payment is a voucher
+    ' of its own.
     <Fact>
     Public Sub SupplierPaymentFromTheMenuGoesOnToTheNextNumber()
         db.Scalar("INSERT INTO Suppliers (Sup_ID, Sup_Name, CompID, BranchID) VALUES (3903, N'Grain 3903', 1, 1)")
-        Dim confirmed = 0
+        Dim confirmed = 0, statement As String = Nothing
         Screens.OnSta(Sub()
                           Using main As New MainForm("")
                               main.dtAdministratorInformation = User.GetUserInformations_ByIDAndPassword(1, "1", 1, 1).Tables(0)
                               main.Show()
                               main.تسديدذمةموردToolStripMenuItem.PerformClick()
                               Dim voucher = main.MdiChildren.OfType(Of frm_PaymentVoucher)().Single()
+                              statement = voucher.txtStatment.Text
                               For Each value In {"10.5", "4"}
                                   voucher.cmbSupplier.SelectedValue = 3903
                                   voucher.txtValue.Text = value
@@ -72,6 +74,7 @@ Public Class QuaneTecMainMenuTests
                           End Using
                       End Sub)
         Assert.Equal(2, confirmed)
+        Assert.Equal("", statement)
         Assert.Equal(2, CInt(db.Scalar("SELECT COUNT(DISTINCT Pymnt_Vouch_ID) FROM Payment_Vouchers WHERE Paid_To = 3903")))
     End Sub
 

@@ -99,11 +99,12 @@ Public Class QuaneTecRestaurantOrdersTests
     End Sub
 
     ' A pending delivery at 19:00 is one row of the dispatch list, waiting, with its driver and its
-    ' own invoice; the list, opened from the sales screen's settings, lies over the sales screen.
+    ' own invoice; the list, opened from the sales screen's settings, lies over the sales screen,
+    ' but not over a dialog that the sales screen opens meanwhile.
     <Fact>
     Public Sub PendingDeliveryIsOnTheDispatchListWithItsDriver()
         Item("31103", "Cola", 1)
-        Dim listed As Frm_Dispatch = Nothing, orders = 0
+        Dim listed As Frm_Dispatch = Nothing, orders = 0, overDialog = True
         Screens.OnSta(Sub()
                           Using frm = SalesScreen("31103")
                               Pay(frm, Sub(p)
@@ -118,9 +119,16 @@ Public Class QuaneTecRestaurantOrdersTests
                               listed = Application.OpenForms.OfType(Of Frm_Dispatch)().Single()
                               orders = listed.gvOrders.Rows.Count
                               Assert.True(listed.TopMost AndAlso listed.Owner Is frm)
+                              Screens.WhenOpen(Of frm_Settings)(Sub(s)
+                                                                    overDialog = listed.TopMost
+                                                                    s.Close()
+                                                                End Sub)
+                              Screens.CallPrivate(frm, "btnSettings_Click", frm.btn_Settings, EventArgs.Empty)
+                              Assert.True(listed.TopMost)
                               listed.Close()
                           End Using
                       End Sub)
+        Assert.False(overDialog)
         Assert.Equal(CInt(db.Scalar("SELECT COUNT(*) FROM DriverDispatch WHERE Status = 0")), orders)
         Dim sale = LastInvoice()
         Assert.Equal(1, CInt(db.Scalar("SELECT COUNT(*) FROM DriverDispatch WHERE OrderNo = N'" & sale & "'")))
@@ -138,6 +146,54 @@ Public Class QuaneTecRestaurantOrdersTests
                           End Using
                       End Sub)
         Assert.Equal(1, CInt(db.Scalar("SELECT COUNT(*) FROM DriverDispatch WHERE OrderNo = N'" & LastInvoice() & "' AND DriverID = 3102")))
+        Forget(LastInvoice())
+    End Sub
+
+    ' A driver added on the dispatch list is in its driver box and no longer offered; a pending
+    ' delivery assigned to him sends him out, and his return puts him back in the box.
+    <Fact>
+    Public Sub DriverAddedOnTheDispatchListTakesAnOrderOutAndComesBack()
+        Item("31105", "Hummus", 2)
+        Dim offered = -1, inBox = False, outGrid = 0, outOfBox = False, backInBox = False
+        Screens.OnSta(Sub()
+                          Using frm = SalesScreen("31105")
+                              Pay(frm, Sub(p) p.RB_DeleviryPend.Checked = True)
+                          End Using
+                          Dim sale = LastInvoice().ToString()
+                          Using list As New Frm_Dispatch
+                              list.Show()
+                              Dim DriverInBox = Function() list.cmbDrivers.Items.Cast(Of DataRowView)().Any(Function(r) CInt(r("ID")) = 3103)
+                              Screens.WhenOpen(Of Frm_AddDrivers)(Sub(a)
+                                                                      Dim row = a.gv_Drivers.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CInt(r.Cells("Col_ID").Value) = 3103)
+                                                                      a.gv_Drivers.CurrentCell = row.Cells("Col_ID")
+                                                                      Screens.CallPrivate(a, "gv_Drivers_CellClick", a.gv_Drivers, New DataGridViewCellEventArgs(0, row.Index))
+                                                                  End Sub)
+                              list.btn_Add.PerformClick()
+                              inBox = DriverInBox()
+                              Screens.WhenOpen(Of Frm_AddDrivers)(Sub(a)
+                                                                      offered = a.gv_Drivers.Rows.Cast(Of DataGridViewRow)().Count(Function(r) CInt(r.Cells("Col_ID").Value) = 3103)
+                                                                      a.Close()
+                                                                  End Sub)
+                              list.btn_Add.PerformClick()
+                              list.gvOrders.ClearSelection()
+                              list.gvOrders.Rows.Cast(Of DataGridViewRow)().Single(Function(r) r.Cells("OrderNo").Value.ToString() = sale).Selected = True
+                              list.cmbDrivers.SelectedValue = 3103
+                              list.btnAssign.PerformClick()
+                              outGrid = list.gvDrivers.Rows.Cast(Of DataGridViewRow)().Count(Function(r) CInt(r.Cells("DriverID").Value) = 3103)
+                              outOfBox = Not DriverInBox()
+                              Screens.WhenOpen(Of Frm_OutDispatch)(Sub(o) Screens.Press(o, "btn_ReturnDelivary"))
+                              Dim driver = list.gvDrivers.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CInt(r.Cells("DriverID").Value) = 3103)
+                              Screens.CallPrivate(list, "gvDrivers_CellDoubleClick", list.gvDrivers, New DataGridViewCellEventArgs(0, driver.Index))
+                              backInBox = DriverInBox()
+                          End Using
+                      End Sub)
+        Assert.True(inBox)
+        Assert.Equal(0, offered)
+        Assert.Equal(1, outGrid)
+        Assert.True(outOfBox)
+        Assert.True(backInBox)
+        Assert.Equal(2, CInt(db.Scalar("SELECT Status FROM DriverDispatch WHERE OrderNo = N'" & LastInvoice() & "'")))
+        db.Scalar("DELETE FROM DispatchAvailable WHERE ID = 3103")
         Forget(LastInvoice())
     End Sub
 
