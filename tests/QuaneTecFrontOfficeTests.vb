@@ -232,7 +232,8 @@ Public Class QuaneTecFrontOfficeTests
     ' A customer numbered as the customer card numbers a new one buys on credit: the invoice is
     ' booked to that customer, not to the cash customer (the save books customer 2 as 1), and
     ' the close cash's drawer total does not count it. The next sale starts with the cash
-    ' customer; a payment window closed without paying keeps the customer.
+    ' customer; a payment window closed without paying keeps the sale and its customer for the
+    ' next TOTAL.
     <Fact>
     Public Sub CreditSaleIsBookedToTheCustomer()
         Dim id = POSBuissnes.Customer.GetMaxCustID(1, 1) + 1
@@ -260,12 +261,17 @@ Public Class QuaneTecFrontOfficeTests
                               Screens.WhenOpen(Of frmPayment2)(Sub(p) p.Close())
                               frm.btn_Total.PerformClick()
                               keptValue = frm.cmdCustumerName.SelectedValue
+                              Screens.WhenOpen(Of frmPayment2)(Sub(p)
+                                                                   Screens.Find(Of CheckBox)(p, "CB_Credit").Checked = True
+                                                                   Screens.Press(p, "btnDone")
+                                                               End Sub)
+                              frm.btn_Total.PerformClick()
                           End Using
                       End Sub)
         Assert.Equal(before, after, 2)
         Assert.Equal(0, nextIndex)
         Assert.Equal(id, CInt(keptValue))
-        Assert.Equal(id, CInt(db.Scalar("SELECT Customer_No FROM MasterInvoice m INNER JOIN SlaveInv s ON s.Inv_No = m.Invoice_No WHERE s.Item_Barcode = N'9491'")))
+        Assert.Equal("2 2", db.Scalar("SELECT CAST(COUNT(*) AS nvarchar) + N' ' + CAST(SUM(CASE WHEN m.Customer_No = " & id & " THEN 1 ELSE 0 END) AS nvarchar) FROM MasterInvoice m INNER JOIN SlaveInv s ON s.Inv_No = m.Invoice_No WHERE s.Item_Barcode = N'9491'"))
     End Sub
 
     ' Shown as its dialog, as the main window's Invoice button shows it, and made the active window

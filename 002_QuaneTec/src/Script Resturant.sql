@@ -5099,7 +5099,7 @@ GO
 CREATE PROCEDURE [dbo].[SP_Drivers] @Type nvarchar(50) = NULL
 AS
 BEGIN
-    SELECT Users_ID AS ID, User_Full_Name AS DriverName, User_Login_Name, EndShift FROM Users
+    SELECT Users_ID AS ID, User_Full_Name AS DriverName FROM Users
     WHERE Phone_No IN (N'd', N'D') ORDER BY User_Full_Name;
 END
 GO

@@ -468,7 +468,10 @@ Partial Public Class frmFrontOffice
                             isAllIsOK = vbFalse
                         Else
                             ' When the payment is cancelled and no special sale applies, the cart
-                            ' and flags stay as they are and the reset below is skipped.
+                            ' and its customer stay, TOTAL takes them again, and the reset below
+                            ' is skipped.
+                            bAllowCallingbtn_Total_Click = vbTrue
+                            CmdCustomerIndexProcessing = False
                             Exit Sub
                         End If
                     End If

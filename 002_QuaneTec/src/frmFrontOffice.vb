@@ -450,9 +450,9 @@ Partial Public Class frmFrontOffice
     Dim XInvoiceTotal As Double
     Dim PointTransferingServer As Integer
     ''' <summary>
-    ''' It is declared with no As clause, so the field is Object.
+    ''' The four slots for invoices saved while the print worker is busy; -1 is a free slot.
     ''' </summary>
-    Dim NotPrintedInvoice
+    Dim NotPrintedInvoice() As Integer = {-1, -1, -1, -1}
     Dim WaterIdBeforeSplit As Integer
     Public DtHoldPrinting As DataTable
     Dim CustHold As String

@@ -56,6 +56,7 @@ Partial Public Class frm_Customer
         cmbTaxType.SelectedValue = row("TaxType")
         cmbTypePrice.SelectedValue = row("PriceType")
         tbPointCardAsVisaNumber.Text = row("PointsCard").ToString
+        GetCustomerPoint()
         txt_CustPhone2.Text = row("Phone2").ToString
         Cmd_City.SelectedValue = row("CityID")
         Cmd_Region.SelectedValue = row("RegionID")
