@@ -254,7 +254,8 @@ Partial Public Class frmPayment2
 
     End Sub
     Private Sub frmPayment2_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        ' Mono gives UserClosing for a close by the dialog's result too: a paid sale is not kept.
+        ' Mono gives UserClosing for a close by the dialog's result too: only an unpaid close
+        ' keeps the customer.
         If e.CloseReason = CloseReason.UserClosing AndAlso DialogResult <> DialogResult.OK Then
             frmFrontOffice.CmdCustomerIndexProcessing = True
         End If
