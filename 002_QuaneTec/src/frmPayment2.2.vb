@@ -337,12 +337,10 @@ Partial Public Class frmPayment2
         End If
         ShowDriver(RB_Delivery2.Checked Or RB_DeleviryPend.Checked)
         ShowOptionBoxes(sender, e)
-        ' A reservation closed from the table diagram is paid in full at once. Its Close inside
-        ' Load does not end ShowDialog under Mono while the sales screen is the active dialog;
-        ' the dialog's result does.
+        ' A reservation closed from the table diagram is paid in full at once. Done ends the
+        ' dialog by its result, which ends ShowDialog under Mono even inside Load.
         If bCloseTheInvoiceAutomaticForTableReservation = True Then
             btnDone_Click(sender, e)
-            If bIsDoneAndSave Then DialogResult = DialogResult.OK
         End If
     End Sub
 
