@@ -12,6 +12,24 @@ Public Class Frm_Dispatch
     Private Sub Frm_Dispatch_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ChangeLanguage(Me)
         FillData()
+        AddHandler Application.Idle, AddressOf GiveOwnerModalContext
+    End Sub
+
+    Private Sub Frm_Dispatch_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        RemoveHandler Application.Idle, AddressOf GiveOwnerModalContext
+    End Sub
+
+    Private Shared ReadOnly ModalContext As Reflection.FieldInfo = GetType(Form).GetField("context", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+
+    ''' <summary>
+    ''' Mono hands a click on another window back to the modal window, here the sales screen that
+    ''' owns the list, when the two have no modal context, and each dialog that closes (the settings
+    ''' dialog that opened the list among them) takes the sales screen's. It gets one again as soon
+    ''' as the program is idle, so that a click activates the list, and its driver box opens and
+    ''' takes the keys.
+    ''' </summary>
+    Private Sub GiveOwnerModalContext(sender As Object, e As EventArgs)
+        If Owner IsNot Nothing AndAlso Owner.Modal AndAlso ModalContext?.FieldType Is GetType(ApplicationContext) AndAlso ModalContext.GetValue(Owner) Is Nothing Then ModalContext.SetValue(Owner, New ApplicationContext())
     End Sub
 
     ''' <summary>

@@ -531,9 +531,9 @@ Partial Public Class frmFrontOffice
                     Case 8
                         Dim frmDispatch As New Frm_Dispatch
                         ' Dispatch is opened modeless, so the register stays usable while it is
-                        ' open, and owned by it and on top, so that it shows over it and takes the
-                        ' mouse: Mono hands the activation back to the sales screen, a dialog. The
-                        ' list leaves the top to the dialogs that open meanwhile (Frm_Dispatch).
+                        ' open, and owned by it and on top, so that it shows over it. The list
+                        ' leaves the top to the dialogs that open meanwhile and can be activated
+                        ' over the sales screen, a dialog (Frm_Dispatch).
                         frmDispatch.TopMost = True
                         frmDispatch.Show(Me)
                     Case 9

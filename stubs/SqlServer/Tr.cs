@@ -185,6 +185,11 @@ public class Tr
             case LeftFunctionCall lf: return $"tsql_left({L(lf.Parameters)})";
             case RightFunctionCall rf: return $"tsql_right({L(rf.Parameters)})";
             case FunctionCall f: return Call(f);
+            case OdbcFunctionCall oc:
+                // { fn NAME(args) }: SQL Server runs the ODBC scalar function as its own NAME (IFNULL and NOW under their T-SQL names).
+                var odbc = new FunctionCall { FunctionName = new Identifier { Value = oc.Name.Value.ToUpperInvariant() switch { "IFNULL" => "ISNULL", "NOW" => "GETDATE", var n => n } } };
+                foreach (var p in oc.Parameters) odbc.Parameters.Add(p);
+                return Call(odbc);
             default: return Raw(e);
         }
     }
