@@ -126,16 +126,17 @@ Public Class QuaneTecReportButtonsTests
                       End Sub)
     End Sub
 
-    ' The customer's receipt of the day is on its deposit report; the items held in a store are
-    ' posted as that store's purchase.
+    ' The customer's credit invoice is on its credit report and the receipt of the day on its
+    ' deposit report; the items held in a store are posted as that store's purchase.
     <Fact>
-    Public Sub DepositReportAndItemsTransfer()
+    Public Sub CreditAndDepositReportsAndItemsTransfer()
         db.Scalar("INSERT INTO Receipt_Vouchers (Receipt_Voucher_ID, Receipt_Voucher_Date, Receipt_Voucher_Val, Receipt_From, Receipt_Voucher_Type, Statment, CompID, BranchID) VALUES (8601, GETDATE(), 5, 86, 1, N'Paid86', 1, 1)")
         db.Scalar("INSERT INTO MultiStoreQuantity (ProductNo, StoreNo, P_Current_Qnty, P_Cost, CompID, BranchID) VALUES (8601, 1, 7, 1, 1, 1)")
         Screens.OnSta(Sub()
                           Using credit As New frm_CreditCustomer
                               credit.Show()
                               credit.CombCustomer.SelectedValue = 86
+                              Assert.Matches("8602 \| [^|]+\| Huda \| 6\s", Shown(credit.btn_CreditReport))
                               Dim deposits = Shown(credit.btn_DepositReport)
                               Assert.Contains("(1 rows)", deposits)
                               Assert.Contains("Paid86", deposits)

@@ -150,7 +150,8 @@ Public Class QuaneTecRestaurantOrdersTests
     End Sub
 
     ' A driver added on the dispatch list is in its driver box and no longer offered; a pending
-    ' delivery assigned to him sends him out, and his return puts him back in the box.
+    ' delivery assigned to him, the second driver in the box, sends him out, and his return puts
+    ' him back in the box.
     <Fact>
     Public Sub DriverAddedOnTheDispatchListTakesAnOrderOutAndComesBack()
         Item("31105", "Hummus", 2)
@@ -163,12 +164,14 @@ Public Class QuaneTecRestaurantOrdersTests
                           Using list As New Frm_Dispatch
                               list.Show()
                               Dim DriverInBox = Function() list.cmbDrivers.Items.Cast(Of DataRowView)().Any(Function(r) CInt(r("ID")) = 3103)
-                              Screens.WhenOpen(Of Frm_AddDrivers)(Sub(a)
-                                                                      Dim row = a.gv_Drivers.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CInt(r.Cells("Col_ID").Value) = 3103)
-                                                                      a.gv_Drivers.CurrentCell = row.Cells("Col_ID")
-                                                                      Screens.CallPrivate(a, "gv_Drivers_CellClick", a.gv_Drivers, New DataGridViewCellEventArgs(0, row.Index))
-                                                                  End Sub)
-                              list.btn_Add.PerformClick()
+                              For Each id In {3102, 3103}
+                                  Screens.WhenOpen(Of Frm_AddDrivers)(Sub(a)
+                                                                          Dim row = a.gv_Drivers.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CInt(r.Cells("Col_ID").Value) = id)
+                                                                          a.gv_Drivers.CurrentCell = row.Cells("Col_ID")
+                                                                          Screens.CallPrivate(a, "gv_Drivers_CellClick", a.gv_Drivers, New DataGridViewCellEventArgs(0, row.Index))
+                                                                      End Sub)
+                                  list.btn_Add.PerformClick()
+                              Next
                               inBox = DriverInBox()
                               Screens.WhenOpen(Of Frm_AddDrivers)(Sub(a)
                                                                       offered = a.gv_Drivers.Rows.Cast(Of DataGridViewRow)().Count(Function(r) CInt(r.Cells("Col_ID").Value) = 3103)
@@ -192,8 +195,8 @@ Public Class QuaneTecRestaurantOrdersTests
         Assert.Equal(1, outGrid)
         Assert.True(outOfBox)
         Assert.True(backInBox)
-        Assert.Equal(2, CInt(db.Scalar("SELECT Status FROM DriverDispatch WHERE OrderNo = N'" & LastInvoice() & "'")))
-        db.Scalar("DELETE FROM DispatchAvailable WHERE ID = 3103")
+        Assert.Equal("3103 Omar Khalil 2", db.Scalar("SELECT CAST(DriverID AS nvarchar) + N' ' + DriverName + N' ' + CAST(Status AS nvarchar) FROM DriverDispatch WHERE OrderNo = N'" & LastInvoice() & "'"))
+        db.Scalar("DELETE FROM DispatchAvailable WHERE ID IN (3102, 3103)")
         Forget(LastInvoice())
     End Sub
 
