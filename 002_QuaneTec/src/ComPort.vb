@@ -15,6 +15,8 @@ Public Class ComPort
 
             Dim frmMsg As New frm_Msg(ex.Message, False, 0)
             frmMsg.ShowDialog()
+        Finally
+            mySerialPort.Close()
         End Try
 
     End Sub
@@ -69,6 +71,8 @@ Public Class ComPort
                 s = s + 1
             Catch ex As Exception
                 i = i + 1
+            Finally
+                conn.Close()
             End Try
         Next
         ' i counts rows that failed and s counts rows that were updated.
