@@ -105,6 +105,7 @@ Public Class ControlScreens
                     frm = openForms(key)
                     frm.Close()
                     frm.Dispose()
+                    openForms.Remove(key)
 
                 End If
             Next
