@@ -334,13 +334,13 @@ Partial Class Frm_AddBilliardsTables
         'OpenFileDialog1
         '
         Me.OpenFileDialog1.FileName = "OpenFileDialog1"
-        Me.OpenFileDialog1.Filter = My.Resources.FrMessagesResources.Pleaseentercustomername
-        Me.OpenFileDialog1.Title = My.Resources.FrMessagesResources.Pleaseentercustomername
+        Me.OpenFileDialog1.Filter = "Image Files|*.jpg;*.jpeg;*.png;*.bmp;*.gif|All Files|*.*"
+        Me.OpenFileDialog1.Title = ""
         '
         'SaveFileDialog1
         '
-        Me.SaveFileDialog1.Filter = My.Resources.FrMessagesResources.Pleaseentercustomername
-        Me.SaveFileDialog1.Title = My.Resources.FrMessagesResources.Pleaseentercustomername
+        Me.SaveFileDialog1.Filter = "Image Files|*.jpg;*.jpeg;*.png;*.bmp;*.gif|All Files|*.*"
+        Me.SaveFileDialog1.Title = ""
         '
         'Frm_AddBilliardsTables
         '
