@@ -113,6 +113,7 @@ Public Class Frm_AddBilliardsTables
         ' Unlike insert, the number goes as text. The form resets whatever the result.
         Result = clsBilliardsTables.UpdateBilliardsTables(TablID, txtTableNo.Text, txtTableName.Text, txtBarcodeTable.Text, txtTableName.Text + ".png", True, False, cmbGroupNo.SelectedValue, CB_IsPreHour.Checked, CB_IsConnectLight.Checked, txtCodeOpenLight.Text, txtCloseCodeLight.Text)
         If Result = 1 Then
+            SaveImage()
             HaveChanged = True
             Dim MyMessages As New frm_Msg(ChangeMessages("UpdateSuccessfully"), False, 0)
             MyMessages.ShowDialog()
@@ -403,8 +404,10 @@ Public Class Frm_AddBilliardsTables
                 fs = New FileStream(OpenFileDialog1.FileName, FileMode.Open, FileAccess.Read)
                 oPictureBox.Image = Image.FromStream(fs)
                 oPictureBox.ImageLocation = OpenFileDialog1.FileName
+                fs.Close()
 
             Catch ex As Exception
+                If fs IsNot Nothing Then fs.Close()
                 oPictureBox.ImageLocation = Nothing
                 oPictureBox.Image = Nothing
             End Try
@@ -421,16 +424,18 @@ Public Class Frm_AddBilliardsTables
         Dim Path As String = ""
         Path = mypath.FullName & "\Images\"
         Dim oIMgDir As DirectoryInfo = New DirectoryInfo(Path)
-        ' When the folder is first created, the copy is outside any Try, so a missing source path
-        ' raises here.
+        ' When the folder is first created, a failed copy, such as a missing source path, is
+        ' ignored.
         If Not oIMgDir.Exists Then
             oIMgDir.Create()
-            File.Copy(SourcePath, DistenationPath, True)
+            Try
+                File.Copy(SourcePath, DistenationPath, True)
+            Catch : End Try
         Else
             Try
-                ' File.Replace needs an existing destination. For a new image it throws, and the
-                ' copy below runs instead.
-                File.Replace(SourcePath, DistenationPath, True)
+                ' The copy overwrites an existing image. If it throws, the copy below is tried
+                ' once more.
+                File.Copy(SourcePath, DistenationPath, True)
             Catch ex As Exception
                 Try
                     File.Copy(SourcePath, DistenationPath, True)
@@ -522,6 +527,7 @@ Public Class Frm_AddBilliardsTables
             fs.Close()
 
         Catch ex As Exception
+            If fs IsNot Nothing Then fs.Close()
             Me.PictureBox1.Image = Nothing
         End Try
 
