@@ -274,6 +274,7 @@ Public Class Frm_AddCustService
                 btn_StripSave.Enabled = False
                 btn_StripUpdate.Enabled = False
                 btn_StripDelete.Enabled = False
+                CalculateTotalDuration()
             End If
         End If
     End Sub
@@ -322,8 +323,9 @@ Public Class Frm_AddCustService
 
     Private Sub btn_ExportExcel_Click(sender As Object, e As EventArgs) Handles btn_ExportExcel.Click
         Dim oExcel As New Excel.Application
-        Dim oBook As Excel.Workbook
+        Dim oBook As Excel.Workbook = Nothing
         Dim oSheet As Excel.Worksheet
+        Try
         oBook = oExcel.Workbooks.Add
         oSheet = oBook.ActiveSheet()
         Dim dt As New DataTable()
@@ -354,6 +356,8 @@ Public Class Frm_AddCustService
         Dim strPath As String = ""
         If SaveFileDialog1.ShowDialog = DialogResult.OK Then
             strPath = SaveFileDialog1.FileName
+        Else
+            Exit Sub
         End If
 
         ' Removing an existing file first keeps SaveAs from stopping on Excel's overwrite prompt.
@@ -364,8 +368,10 @@ Public Class Frm_AddCustService
         oBook.SaveAs(strPath)
 
         ' Closing the workbook and quitting Excel ends the Excel instance started for this export.
-        oBook.Close()
+        Finally
+        If oBook IsNot Nothing Then oBook.Close(False)
         oExcel.Quit()
+        End Try
     End Sub
 
     Private Sub gv_CustomerService_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles gv_CustomerService.CellContentClick
@@ -397,8 +403,9 @@ Public Class Frm_AddCustService
 
     Private Sub btn_ExcelReport_Click(sender As Object, e As EventArgs) Handles btn_ExcelReport.Click
         Dim oExcel As New Excel.Application
-        Dim oBook As Excel.Workbook
+        Dim oBook As Excel.Workbook = Nothing
         Dim oSheet As Excel.Worksheet
+        Try
         oBook = oExcel.Workbooks.Add
         oSheet = oBook.ActiveSheet()
         Dim dt As New DataTable()
@@ -428,6 +435,8 @@ Public Class Frm_AddCustService
         Dim strPath As String = ""
         If SaveFileDialog1.ShowDialog = DialogResult.OK Then
             strPath = SaveFileDialog1.FileName
+        Else
+            Exit Sub
         End If
 
         If System.IO.File.Exists(strPath) Then
@@ -436,8 +445,10 @@ Public Class Frm_AddCustService
 
         oBook.SaveAs(strPath)
 
-        oBook.Close()
+        Finally
+        If oBook IsNot Nothing Then oBook.Close(False)
         oExcel.Quit()
+        End Try
     End Sub
 
 End Class

@@ -51,7 +51,7 @@ namespace Microsoft.Office.Interop.Excel
         internal bool Closed;
         public object ActiveSheet => sheets[0];
         public Sheets Sheets { get; }
-        public void Close() { Closed = true; }
+        public void Close(object SaveChanges = null) { Closed = true; }
 
         public void SaveAs(object Filename)
         {
