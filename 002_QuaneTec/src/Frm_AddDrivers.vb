@@ -13,9 +13,9 @@ Public Class Frm_AddDrivers
         dtTemp.Columns.Add("ID", GetType(Integer))
         dtTemp.Columns.Add("DriverName", GetType(String))
         _DtDrivers = dtTemp
-        ' After this call, DtDrivers and DtOut refer to the same table object, so a row added
-        ' through one also shows in the other.
-        _DtOut = dtTemp
+        ' After this call, DtOut is a separate table with the same columns, so a row added
+        ' through DtDrivers does not show in DtOut.
+        _DtOut = dtTemp.Clone()
 
     End Sub
 
