@@ -73,7 +73,7 @@ conyinue:
             For i = 0 To gvSlaveInvoice.Rows.Count - 1
                 total += gvSlaveInvoice.Rows(i).Cells("Col_TotalPrice").Value
                 If CBool(gvSlaveInvoice.Rows(i).Cells("Col_IsSelect").Value) Then
-                    ToatlSelect += gvSlaveInvoice.Rows(i).Cells("Col_TotalPrice").Value
+                    ToatlSelect += gvSlaveInvoice.Rows(i).Cells("Col_TotalPrice").Value * (1 - Convert.ToDouble(gvSlaveInvoice.Rows(i).Cells("Col_DiscountPer").Value))
                 End If
 
             Next
@@ -82,17 +82,19 @@ conyinue:
 
 
         Catch ex As Exception
-
+            Dim er = ErrorCs.Log_Error(Name, "Frm_AllSlaveInvoice_Load", ex, User_ID)
         End Try
 
     End Sub
 
     Private Sub Chk_SelectAll_CheckedChanged(sender As Object, e As EventArgs) Handles Chk_SelectAll.CheckedChanged
         Try
+            Dim sel As Double = 0
             If Chk_SelectAll.Checked Then
                 For i = 0 To gvSlaveInvoice.Rows.Count - 1
 
                     gvSlaveInvoice.Rows(i).Cells("Col_IsSelect").Value = True
+                    sel += gvSlaveInvoice.Rows(i).Cells("Col_TotalPrice").Value * (1 - Convert.ToDouble(gvSlaveInvoice.Rows(i).Cells("Col_DiscountPer").Value))
                 Next
             Else
                 For i = 0 To gvSlaveInvoice.Rows.Count - 1
@@ -100,6 +102,7 @@ conyinue:
                     gvSlaveInvoice.Rows(i).Cells("Col_IsSelect").Value = False
                 Next
             End If
+            lbl_TotalSelect.Text = Format(sel, "0.000")
 
         Catch ex As Exception
             Dim er = ErrorCs.Log_Error(Name, "Chk_SelectAll_CheckedChanged", ex, User_ID)
@@ -145,6 +148,7 @@ conyinue:
                 frmRecpt.TreeRecVouch.Enabled = False
                 frmRecpt.ShowDialog()
                 FlagCust = 0
+                frmRecpt.Dispose()
             ElseIf fr.DialogResult = Windows.Forms.DialogResult.No Then
 
                 FrCrdit.ShowDialog()
@@ -154,6 +158,10 @@ conyinue:
 
         Catch ex As Exception
             Dim er = ErrorCs.Log_Error(Name, "Btn_ReceivablesSales_Click", ex, User_ID)
+        Finally
+            fr.Dispose()
+            frm.Dispose()
+            FrCrdit.Dispose()
         End Try
 
     End Sub
@@ -186,13 +194,14 @@ conyinue:
                 End If
 
             End If
-            AddHandler gvSlaveInvoice.CurrentCellDirtyStateChanged, AddressOf gvSlaveInvoice_CurrentCellDirtyStateChanged
 
             lbl_TotalSelect.Text = Volume
             lbl_Total.Text = Format(Val(lbl_Total.Text), "0.000")
             lbl_TotalSelect.Text = Format(Val(lbl_TotalSelect.Text), "0.000")
         Catch ex As Exception
             Dim er = ErrorCs.Log_Error(Name, "gvSlaveInvoice_CurrentCellDirtyStateChanged", ex, User_ID)
+        Finally
+            AddHandler gvSlaveInvoice.CurrentCellDirtyStateChanged, AddressOf gvSlaveInvoice_CurrentCellDirtyStateChanged
         End Try
 
     End Sub
