@@ -70,7 +70,12 @@ Public Class Frm_AntiProdect
             txtBarcod.Text = frmSearch.sBarcode
         End If
 
-        dtInformationProdect = Product.dtGetProductBarcodeByID2(CInt(txtBarcod.Text), CompID, LocalBranchNo)
+        Dim nBarcode As Integer
+        If Integer.TryParse(txtBarcod.Text, nBarcode) Then
+            dtInformationProdect = Product.dtGetProductBarcodeByID2(nBarcode, CompID, LocalBranchNo)
+        Else
+            dtInformationProdect = New DataTable
+        End If
         If txtBarcod.Text <> BarcodAlter Then
             If dtInformationProdect.Rows.Count > 0 Then
                 If gvAlternative.Rows.Count = 0 Then
@@ -102,9 +107,22 @@ Public Class Frm_AntiProdect
             If txtBarcod.Text <> BarcodAlter Then
 
                 If txtBarcod.Text <> String.Empty And txtBarcod.Text <> "" Then
-                    dtInformationProdect = Product.dtGetProductBarcodeByID2(CInt(txtBarcod.Text), CompID, LocalBranchNo)
+                    Dim nBarcode As Integer
+                    If Integer.TryParse(txtBarcod.Text, nBarcode) Then
+                        dtInformationProdect = Product.dtGetProductBarcodeByID2(nBarcode, CompID, LocalBranchNo)
+                    Else
+                        dtInformationProdect = New DataTable
+                    End If
                     If dtInformationProdect.Rows.Count > 0 Then
-                        gvAlternative.Rows.Add(dtInformationProdect.Rows(0).Item("P_Barcode"), dtInformationProdect.Rows(0).Item("P_ADesc"))
+                        Dim BN As Boolean = True
+                        For i As Integer = 0 To gvAlternative.Rows.Count - 1
+                            If dtInformationProdect.Rows(0).Item("P_Barcode") = gvAlternative.Rows(i).Cells("Col_Barcod").Value Then
+                                BN = False
+                            End If
+                        Next
+                        If BN = True Then
+                            gvAlternative.Rows.Add(dtInformationProdect.Rows(0).Item("P_Barcode"), dtInformationProdect.Rows(0).Item("P_ADesc"))
+                        End If
 
                     Else
                         MsgBox(SharedFunction.ChangeMessages("NoItemForThisNumber"))
