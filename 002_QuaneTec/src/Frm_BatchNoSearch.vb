@@ -81,9 +81,12 @@ Public Class Frm_BatchNoSearch
                     Using ms As New MemoryStream(bytes)
 
                         Dim Img As Image = Image.FromStream(ms)
-                        PicSign.Image = Img
+                        PicSign.Image = New Bitmap(Img)
+                        Img.Dispose()
                     End Using
                 Catch ex As Exception
+                    PicSign.Image = Nothing
+                    PicSign.Visible = False
                 End Try
             Else
                 PicSign.Image = Nothing
@@ -113,6 +116,7 @@ Public Class Frm_BatchNoSearch
 
     Private Sub gvMassIntegration_KeyUp(sender As Object, e As KeyEventArgs) Handles gvMassIntegration.KeyUp
         ' Arrow keys move the selection without a click, so the signature is refreshed here.
+        If dtBatchNo Is Nothing OrElse gvMassIntegration.CurrentRow Is Nothing Then Exit Sub
         ShowSign(dtBatchNo.Rows(gvMassIntegration.CurrentRow.Index()).Item("Invoice_No"))
     End Sub
 
