@@ -77,11 +77,23 @@ Public Class Frm_CarInformation
     Private Sub btnSave_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_StripSave.Click
         ' With no grid rows nothing is saved, not even the car header.
         If Gv_CarDetails.Rows.Count > 0 Then
+            Dim carType, carYear, typeNo As Integer
+            Try
+                carType = CInt(txtCarType.Text)
+                carYear = CInt(txtYear.Text)
+                typeNo = CInt(txtTypeNo.Text)
+            Catch ex As Exception
+                Dim fmsg As New frm_Msg(ChangeMessages("PleaseEnterNumbersOnly"), False, 0)
+                fmsg.ShowDialog()
+                Exit Sub
+            End Try
             For i As Integer = 0 To Gv_CarDetails.Rows.Count - 1
-                ' The header values go out again with every part row. CInt throws on empty or
-                ' non-numeric type, year or type number text.
-                POSBuissnes.CarHD.CarInsertHeaderAndDetial(txtCarNumber.Text, CInt(txtCarType.Text), CInt(txtYear.Text), txtTheProgressOfEngine.Text, txtColorOfCar.Text, txtNoteH.Text, CInt(CmbCust.SelectedValue), CInt(txtTypeNo.Text), CStr(Gv_CarDetails.Rows(i).Cells("Barcod").Value), CStr(Gv_CarDetails.Rows(i).Cells("PName").Value), CDbl(Gv_CarDetails.Rows(i).Cells("QTY").Value), CDbl(Gv_CarDetails.Rows(i).Cells("Price").Value), 0, CStr(Gv_CarDetails.Rows(i).Cells("Note").Value))
+                ' The header values go out again with every part row. Type, year and type number
+                ' are checked as numbers before any row is saved.
+                POSBuissnes.CarHD.CarInsertHeaderAndDetial(txtCarNumber.Text, carType, carYear, txtTheProgressOfEngine.Text, txtColorOfCar.Text, txtNoteH.Text, CInt(CmbCust.SelectedValue), typeNo, CStr(Gv_CarDetails.Rows(i).Cells("Barcod").Value), CStr(Gv_CarDetails.Rows(i).Cells("PName").Value), CDbl(Gv_CarDetails.Rows(i).Cells("QTY").Value), CDbl(Gv_CarDetails.Rows(i).Cells("Price").Value), 0, CStr(Gv_CarDetails.Rows(i).Cells("Note").Value))
             Next
+            Flag = 0
+            disableBtnChange()
         End If
 
     End Sub
