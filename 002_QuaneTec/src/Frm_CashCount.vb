@@ -91,6 +91,17 @@ Public Class Frm_CashCount
                 chk_Active5c.Checked = CBool(.Item("Val5c"))
                 chk_Active1c.Checked = CBool(.Item("Val1c"))
             End With
+            txt100d.Enabled = chk_Active100.Checked
+            txt50d.Enabled = chk_Active50d.Checked
+            txt20d.Enabled = chk_Active20d.Checked
+            txt10d.Enabled = chk_Active10d.Checked
+            txt5d.Enabled = chk_Active5d.Checked
+            txt1d.Enabled = chk_Active1d.Checked
+            txt50c.Enabled = chk_Active50c.Checked
+            txt25c.Enabled = chk_Active25c.Checked
+            txt10c.Enabled = chk_Active10c.Checked
+            txt5c.Enabled = chk_Active5c.Checked
+            txt1c.Enabled = chk_Active1c.Checked
         End If
     End Sub
     ''' <summary>
@@ -186,27 +197,27 @@ Public Class Frm_CashCount
             Dim _Total As Decimal = Val(Me.ActiveControl.Tag) * Val(Me.ActiveControl.Text.Trim)
             Select Case Me.ActiveControl.Name
                 Case "txt100d"
-                    lblT100d.Text = CurrencyCode & _Total
+                    lblT100d.Text = CurrencyCode & _Total.ToString(System.Globalization.CultureInfo.InvariantCulture)
                 Case "txt50d"
-                    lblT50d.Text = CurrencyCode & _Total
+                    lblT50d.Text = CurrencyCode & _Total.ToString(System.Globalization.CultureInfo.InvariantCulture)
                 Case "txt20d"
-                    lblT20d.Text = CurrencyCode & _Total
+                    lblT20d.Text = CurrencyCode & _Total.ToString(System.Globalization.CultureInfo.InvariantCulture)
                 Case "txt10d"
-                    lblT10d.Text = CurrencyCode & _Total
+                    lblT10d.Text = CurrencyCode & _Total.ToString(System.Globalization.CultureInfo.InvariantCulture)
                 Case "txt5d"
-                    lblT5d.Text = CurrencyCode & _Total
+                    lblT5d.Text = CurrencyCode & _Total.ToString(System.Globalization.CultureInfo.InvariantCulture)
                 Case "txt1d"
-                    lblT1d.Text = CurrencyCode & _Total
+                    lblT1d.Text = CurrencyCode & _Total.ToString(System.Globalization.CultureInfo.InvariantCulture)
                 Case "txt50c"
-                    lblT50c.Text = CurrencyCode & _Total
+                    lblT50c.Text = CurrencyCode & _Total.ToString(System.Globalization.CultureInfo.InvariantCulture)
                 Case "txt25c"
-                    lblT25c.Text = CurrencyCode & _Total
+                    lblT25c.Text = CurrencyCode & _Total.ToString(System.Globalization.CultureInfo.InvariantCulture)
                 Case "txt10c"
-                    lblT10c.Text = CurrencyCode & _Total
+                    lblT10c.Text = CurrencyCode & _Total.ToString(System.Globalization.CultureInfo.InvariantCulture)
                 Case "txt5c"
-                    lblT5c.Text = CurrencyCode & _Total
+                    lblT5c.Text = CurrencyCode & _Total.ToString(System.Globalization.CultureInfo.InvariantCulture)
                 Case "txt1c"
-                    lblT1c.Text = CurrencyCode & _Total
+                    lblT1c.Text = CurrencyCode & _Total.ToString(System.Globalization.CultureInfo.InvariantCulture)
             End Select
 
         Catch ex As Exception
