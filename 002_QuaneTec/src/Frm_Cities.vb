@@ -200,8 +200,10 @@ Public Class Frm_Cities
 
         ' Opr is 1 after New and 2 after Update; any other value only resets the form.
         If Opr = 1 Then
+            If Validation() = True Then Exit Sub
             AddNewRecord()
         ElseIf Opr = 2 Then
+            If Validation() = True Then Exit Sub
             UpdateRecord()
         End If
 
@@ -260,9 +262,11 @@ Public Class Frm_Cities
     End Sub
 
     Private Sub txtCitiesAName_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCitiesAName.GotFocus
-        ' The Arabic field uses the second installed input language, so at least two must be
-        ' installed or this index throws.
-        InputLanguage.CurrentInputLanguage = InputLanguage.InstalledInputLanguages(1)
+        ' The Arabic field uses the second installed input language when at least two are
+        ' installed.
+        If InputLanguage.InstalledInputLanguages.Count > 1 Then
+            InputLanguage.CurrentInputLanguage = InputLanguage.InstalledInputLanguages(1)
+        End If
     End Sub
 
     Private Sub txtCitiesEName_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCitiesEName.GotFocus
