@@ -93,7 +93,7 @@ Public Class Frm_CloseCash
     ''' client pixels, not GroupBox1's.
     ''' </summary>
     Private Sub Frm_CloseCash_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
-        Dim blackPen As New Pen(Color.Black, 3)
+        Using blackPen As New Pen(Color.Black, 3)
 
         ' Create coordinates for the starting point and ending point of the line.
         Dim x1 As Single = 100.0F
@@ -104,6 +104,7 @@ Public Class Frm_CloseCash
 
         ' Draw the line.
         e.Graphics.DrawLine(blackPen, x1, y1, x2, y2)
+        End Using
     End Sub
     ''' <summary>
     ''' Reads the point's invoices from FromDate to the end of ToDate (the full sales search, any
