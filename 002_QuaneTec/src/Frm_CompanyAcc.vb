@@ -31,7 +31,7 @@ Public Class Frm_CompanyAcc
         TreeCompany.Nodes.Clear()
         Dim rowparent As New TreeNode(ChangeMessages("insurancecompanies"))
         ' The root's Tag is 0, so selecting it asks for company 0. If no row comes back, Rows(0)
-        ' throws and the empty Catch leaves the text boxes as they were.
+        ' throws and the Catch clears the text boxes.
         rowparent.Tag = 0
 
         Dim OBJ As DataTable = CompanyAcc.SelectAll_CompanyAccInformations.Tables(0)
@@ -59,16 +59,16 @@ Public Class Frm_CompanyAcc
         disableBtnChange()
         Try
             Dim objCompany As DataTable = CompanyAcc.SelectCompanyAccByID(TreeCompany.SelectedNode.Tag).Tables(0)
-            txtC_No.Text = objCompany.Rows(0).Item("CompanyID")
-            txtCNameAr.Text = objCompany.Rows(0).Item("CompanyNameAr")
-            txtCNameEn.Text = objCompany.Rows(0).Item("CompanyNameEn")
-            txtCompanyCust.Text = objCompany.Rows(0).Item("POX")
-            txtPerCompany.Text = objCompany.Rows(0).Item("PerCompany")
-            txtPerMyCompany.Text = objCompany.Rows(0).Item("PerMyCompany")
-            txtPhone.Text = objCompany.Rows(0).Item("Phone")
-            txtAddress.Text = objCompany.Rows(0).Item("Address")
+            txtC_No.Text = objCompany.Rows(0).Item("CompanyID").ToString
+            txtCNameAr.Text = objCompany.Rows(0).Item("CompanyNameAr").ToString
+            txtCNameEn.Text = objCompany.Rows(0).Item("CompanyNameEn").ToString
+            txtCompanyCust.Text = objCompany.Rows(0).Item("POX").ToString
+            txtPerCompany.Text = objCompany.Rows(0).Item("PerCompany").ToString
+            txtPerMyCompany.Text = objCompany.Rows(0).Item("PerMyCompany").ToString
+            txtPhone.Text = objCompany.Rows(0).Item("Phone").ToString
+            txtAddress.Text = objCompany.Rows(0).Item("Address").ToString
         Catch ex As Exception
-
+            Clear()
         End Try
     End Sub
 
@@ -89,10 +89,10 @@ Public Class Frm_CompanyAcc
     Private Sub btnSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_StripSave.Click
         Select Case flag
             Case 1
-                ' Rejects only when all six fields are empty, so a single filled field lets the
+                ' Rejects only when all five editable fields are empty, so a single filled field lets the
                 ' save go ahead. Phone and address are never checked, and the message appears only
                 ' on the Arabic interface.
-                If txtC_No.Text = "" AndAlso txtCNameAr.Text = "" AndAlso txtCNameEn.Text = "" AndAlso txtPerCompany.Text = "" AndAlso txtPerMyCompany.Text = "" AndAlso txtCompanyCust.Text = "" Then
+                If txtCNameAr.Text = "" AndAlso txtCNameEn.Text = "" AndAlso txtPerCompany.Text = "" AndAlso txtPerMyCompany.Text = "" AndAlso txtCompanyCust.Text = "" Then
                     If InterfaceLanguage = InterfaceArabic Then
                         lbl_Status.Text = ChangeMessages("placefillrequierd")
                     End If
@@ -113,8 +113,14 @@ Public Class Frm_CompanyAcc
                     lbl_Status.Text = ChangeMessages("placefillrequierd")
                     Exit Sub
                 Else
-                    ' Unlike the add branch, this call has no Try, and lbl_Status is not set.
-                    CompanyAcc.UpdateCompanyAcc(txtC_No.Text, txtCNameAr.Text, txtCNameEn.Text, txtPerCompany.Text, txtPerMyCompany.Text, txtPhone.Text, txtAddress.Text, txtCompanyCust.Text, "")
+                    ' As in the add branch, the outcome is shown in lbl_Status.
+                    Try
+                        CompanyAcc.UpdateCompanyAcc(txtC_No.Text, txtCNameAr.Text, txtCNameEn.Text, txtPerCompany.Text, txtPerMyCompany.Text, txtPhone.Text, txtAddress.Text, txtCompanyCust.Text, "")
+
+                        lbl_Status.Text = ChangeMessages("Operationhassuccessfully")
+                    Catch ex As Exception
+                        lbl_Status.Text = ChangeMessages("Operationhasnotsuccessfully")
+                    End Try
                 End If
             Case 3
                 If txtC_No.Text <> "" Then
