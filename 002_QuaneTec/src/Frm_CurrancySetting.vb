@@ -84,7 +84,7 @@ Public Class Frm_CurrancySetting
         Else ' update old row
             If Validation() Then Exit Sub
             Dim MSGBx1 As MsgBoxResult
-            MSGBx1 = MessageBox.Show("Areyousureyouwanttoupdateinformation", "EditRecord", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
+            MSGBx1 = MessageBox.Show(ChangeMessages("Areyousureyouwanttoupdateinformation"), ChangeMessages("EditRecord"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
             If MSGBx1 = MsgBoxResult.Yes Then
                 CurrencySetting.EditCurrency(txtCurrencyID.Text, txtCurrencyCode.Text, False, txtEnglishCurrencyName.Text, txtEnglishPluralCurrencyName.Text, txtEnglishCurrencyPartName.Text, txtEnglishPluralCurrencyPartName.Text, txtArabic1CurrencyName.Text, txtArabic2CurrencyName.Text, txtArabic310CurrencyName.Text, txtArabic1199CurrencyName.Text, txtArabic1CurrencyPartName.Text, txtArabic310CurrencyPartName.Text, txtArabic2CurrencyPartName.Text, txtArabic1199CurrencyPartName.Text, txtPartPrecision.Text, False)
                 MSG = New frm_Msg(ChangeMessages("UpdateSuccessfully"), False, 0)
@@ -276,9 +276,11 @@ Public Class Frm_CurrancySetting
 
     Private Sub FrmCurrancySetting_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         VisibleBtn(Me, Me.MdiParent)
-        ' Second toggle of the keyboard started in Load. If that process has already exited, this
-        ' call starts a new one.
-        brtn_Keyboard1_Click(sender, e)
+        ' Second toggle of the keyboard started in Load. If that process has already exited, no
+        ' toggle is made, so no new one is started.
+        If oskProcess IsNot Nothing AndAlso Not oskProcess.HasExited Then
+            brtn_Keyboard1_Click(sender, e)
+        End If
     End Sub
 
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_StripExit.Click
