@@ -82,7 +82,7 @@ Public Class Frm_CustomersInfo
                     If dtResult.Rows.Count = 0 Then
                         dtResult = POSBuissnes.SalesReportMaker.DT_CustInfo_Server(_conStrServer, sTr(0), sTr(1) & "-" & sTr(2))
                     End If
-                Else
+                ElseIf sTr.Length > 1 Then
                     dtResult = POSBuissnes.SalesReportMaker.DT_CustInfo_Server(_conStrServer, sTr(0), sTr(1))
                 End If
             End If
