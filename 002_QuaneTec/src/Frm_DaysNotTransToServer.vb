@@ -37,8 +37,6 @@ Public Class Frm_DaysNotTransToServer
         dtInvNotTran = SalesReportMaker.Get_InvoiceNotTransToServer(_OutLetID)
         ' With no rows the label keeps its previous text, initially "0".
         If dtInvNotTran.Rows.Count <> 0 Then
-            ' Overwrites the first row's cell with the number of rows.
-            Dgv_InvNotTrans.Rows(0).Cells("Col_InvNotTrans").Value = dtInvNotTran.Rows.Count
             For i = 0 To dtInvNotTran.Rows.Count - 1
                 ' Each value gets four leading spaces: gaps 5 and 9 give "    5    9".
                 Gaps = Gaps + "    " & dtInvNotTran.Rows(i)("RowGaps")
