@@ -131,6 +131,7 @@ Public Class Frm_DelaySplash
     Private Sub done_Click(sender As Object, e As EventArgs) Handles done.Click
 
         Try
+            If ActiveBarcode Then MyTime = ok.Text.Replace(":", "")
             If Val(MyTime) > 2359 Then
                 Dim msg As New frm_Msg(ChangeMessages("TimeError"), False, 0)
                 msg.ShowDialog()
@@ -140,10 +141,11 @@ Public Class Frm_DelaySplash
                 Exit Sub
             End If
 
-            ' This check shows its message but does not exit, so conversion still runs.
+            ' This check shows its message and exits before conversion runs.
             If Val(MyTime) = 0 Then
                 Dim msg As New frm_Msg(ChangeMessages("PleaseEnterTimeValue"), False, 0)
                 msg.ShowDialog()
+                Exit Sub
             End If
             ' Joins the picker's short date with the padded text, so the future check covers both
             ' date and time.
@@ -159,7 +161,7 @@ Public Class Frm_DelaySplash
             End If
 
             ' The hour is the first two keyed digits. With fewer than two digits Substring throws,
-            ' and the empty Catch leaves the form open with returnDate unset.
+            ' and the Catch shows an error and leaves the form open with returnDate unset.
             If Val(MyTime.Substring(0, 2)) > 12 Then
                 returnVlue = Convert.ToDateTime(ok.Text + " PM").ToString("HH:mm")
             Else
@@ -170,15 +172,17 @@ Public Class Frm_DelaySplash
             returnDate = dtpDriver.Text
             Me.Close()
         Catch ex As Exception
-
+            Dim msg As New frm_Msg(ChangeMessages("TimeError"), False, 0)
+            msg.ShowDialog()
         End Try
 
 
     End Sub
     Private Sub CheckTime()
 
-        ' Only a full four-digit entry can exceed 2359 here, e.g. "2400".
-        If Val(MyTime) > 2359 And Val(MyTime) <> 0 Then
+        ' The entry is checked as its zero-padded display, e.g. "3" as "3000", so hours and minutes stay valid.
+        Dim padded As String = MyTime.PadRight(4, "0"c)
+        If Val(padded) > 2359 Or Val(padded.Substring(2, 2)) > 59 Then
             Dim msg As New frm_Msg(ChangeMessages("TimeError"), False, 0)
             msg.ShowDialog()
             MyTime = ""
