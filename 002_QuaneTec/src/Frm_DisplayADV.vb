@@ -29,7 +29,9 @@ Public Class Frm_DisplayADV
         Try
             lbl_POSSolution.Visible = True
             Dim strImgFIleName As String = IO.Directory.GetCurrentDirectory & "\Images\" & "Slide1 - Copy.jpg"
-            PicLogo.Image = Image.FromFile(strImgFIleName)
+            Using img As Image = Image.FromFile(strImgFIleName)
+                PicLogo.Image = New Bitmap(img)
+            End Using
             PicLogo.SizeMode = PictureBoxSizeMode.Zoom
             PicLogo.Visible = True
         Catch ex As Exception
@@ -100,6 +102,9 @@ Public Class Frm_DisplayADV
 
     Private Sub Frm_DisplayADV_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
         Background_Video.Dispose()
+        If PicLogo.Image IsNot Nothing Then
+            PicLogo.Image.Dispose()
+        End If
     End Sub
 
     Private Sub TimerADV_Tick(sender As Object, e As EventArgs) Handles TimerADV.Tick
