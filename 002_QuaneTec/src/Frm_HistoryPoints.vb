@@ -12,12 +12,16 @@ Public Class Frm_HistoryPoints
 
         Dim dt As DataTable = Customer.Get_CustomerTransactionInfo(CustPointCard, CustNo)
         dgv_TransactionPoints.DataSource = dt
-        ' With no rows, the three total labels keep their earlier values.
+        ' With no rows, the three total labels are reset to zero.
         If dt.Rows.Count > 0 Then
             PointValue.Text = Convert.ToDecimal(dt.Compute("SUM(PointsValue)", ""))
             TotalPointCount.Text = Convert.ToDecimal(dt.Compute("SUM(PointsCount)", ""))
             Count.Text = dt.Rows.Count.ToString
 
+        Else
+            PointValue.Text = "0"
+            TotalPointCount.Text = "0"
+            Count.Text = "0"
         End If
     End Sub
 
