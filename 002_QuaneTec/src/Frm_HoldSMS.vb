@@ -22,7 +22,11 @@ Public Class Frm_HoldSMS
         ' Inserting at index 0 makes "All" the first entry and the initial selection.
         dtAllBranchsInformation.Rows.InsertAt(drAllBranchsInformation, 0)
         cmd_Branch.DataSource = dtAllBranchsInformation
-        cmd_Branch.DisplayMember = "BranchNameAr"
+        If InterfaceLanguage = InterfaceArabic Then
+            cmd_Branch.DisplayMember = "BranchNameAr"
+        Else
+            cmd_Branch.DisplayMember = "BranchNameEn"
+        End If
         cmd_Branch.ValueMember = "BranchNo"
 
         Dim dtIDS As New DataTable
@@ -419,11 +423,11 @@ Public Class Frm_HoldSMS
 
             For i As Integer = 0 To gv_master.Rows.Count - 1
 
-                If Not gv_master.Rows(i).Cells("Col_Cust_Phone").Value Is DBNull.Value Then
+                If SendMsgToCust AndAlso gv_master.Rows(i).Cells("Col_Chk").Value IsNot DBNull.Value AndAlso CBool(gv_master.Rows(i).Cells("Col_Chk").Value) AndAlso Not gv_master.Rows(i).Cells("Col_Cust_Phone").Value Is DBNull.Value Then
                     Dim mobile As String = gv_master.Rows(i).Cells("Col_Cust_Phone").Value
-                    ' One GET is sent per listed row that has a phone, whether or not the row is
-                    ' marked. The number is KeyNo followed directly by the stored phone.
-                    strUrl = linkurl.Trim & "?login_name=SMS_LOGIN_NAME&login_password=SMS_LOGIN_PASSWORD&msg=" & msgtext.Trim & "&mobile_number=" & keyno.Trim & mobile & "&from=StoreSender%20&charset=windows-1256&unicode=0"
+                    ' One GET is sent per marked listed row that has a phone, when sending is
+                    ' enabled. The number is KeyNo followed directly by the stored phone.
+                    strUrl = linkurl.Trim & "?login_name=SMS_LOGIN_NAME&login_password=SMS_LOGIN_PASSWORD&msg=" & Uri.EscapeDataString(msgtext.Trim) & "&mobile_number=" & keyno.Trim & mobile & "&from=StoreSender%20&charset=windows-1256&unicode=0"
                     request = DirectCast(System.Net.WebRequest.Create(strUrl), System.Net.HttpWebRequest)
                     ' The previous response is closed before the variable is reused, so each loop
                     ' pass holds at most one open response.
@@ -434,10 +438,15 @@ Public Class Frm_HoldSMS
             Next
 
             ' Only the status of the last request sent is shown.
-            MessageBox.Show("Response: " & response.StatusDescription)
+            If response IsNot Nothing Then
+                MessageBox.Show("Response: " & response.StatusDescription)
+            Else
+                MessageBox.Show("No message was sent.")
+            End If
         Catch ex As Exception
-
-
+            MessageBox.Show(ex.Message)
+        Finally
+            If response IsNot Nothing Then response.Close()
         End Try
     End Sub
 
