@@ -23,8 +23,8 @@ Public Class Frm_ImportExcel
         dfsds = POSBuissnes.ExcelImport.GetTopFromTempTable()
         GV_TempTable.DataSource = dfsds.Tables(0)
 
-        ' A new table is built for each file picked, and it must exist before the loop below adds
-        ' rows.
+        ' The same table is emptied for each file picked, so dropdowns already shown stay bound to
+        ' it. It must exist before the loop below adds rows.
         createTableOfItem()
 
 
@@ -40,6 +40,7 @@ Public Class Frm_ImportExcel
 
 
     Private Sub FrmImportExcel_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        createTableOfItem()
         GetTablesName()
         SharedFunction.ChangeLanguage(Me)
         Call SharedFunction.ChangeLanguageGrid(GV_TempTable)
@@ -75,19 +76,25 @@ Public Class Frm_ImportExcel
         Dim ListOfLabels As New List(Of Label)
         Dim xxwa As Integer = 1
 
+        For i = Me.Controls.Count - 1 To 0 Step -1
+            If Me.Controls(i).Name.StartsWith("MyLabel") OrElse Me.Controls(i).Name.StartsWith("MyCombo") Then
+                Me.Controls(i).Dispose()
+            End If
+        Next
+
         For i = 0 To ds.Tables(0).Columns.Count - 1
 
             Dim lbl As New Label
             Dim MyCombo As New ComboBox
-            ' With the default Label width of 100, i = 2 gives 26*2 + 1*100 = 152. For i = 0 the
-            ' formula gives -100, so the first pair is placed at x = 26.
-            x = 26 * i + (i - 1) * lbl.Width
-            If i = 0 And 26 * i + (i - 1) * lbl.Width < Me.Width Then
+            ' With the default Label width of 100, i = 1 gives 26*2 + 1*100 = 152. For i = 0 the
+            ' formula gives 26, so the first pair is placed at x = 26.
+            x = 26 * (i + 1) + i * lbl.Width
+            If i = 0 And x < Me.Width Then
                 lbl.Location = New Point(26, 482)
                 MyCombo.Location = New Point(26, 503)
-            ElseIf 26 * i + (i - 1) * lbl.Width < Me.Width Then
-                MyCombo.Location = New Point(26 * i + (i - 1) * lbl.Width, 503)
-                lbl.Location = New Point(26 * i + (i - 1) * lbl.Width, 482)
+            ElseIf x < Me.Width Then
+                MyCombo.Location = New Point(x, 503)
+                lbl.Location = New Point(x, 482)
             Else
                 ' Once a position reaches the form width, the remaining pairs go on a second row.
                 ' xxwa counts from 1 there, giving x = 24, then 148.
@@ -99,6 +106,7 @@ Public Class Frm_ImportExcel
             lbl.Name = "MyLabel" & i.ToString()
             MyCombo.Name = "MyCombo" & i.ToString()
             MyCombo.Width = 70
+            MyCombo.BindingContext = New BindingContext()
             MyCombo.DataSource = dtTableInformation
             MyCombo.DisplayMember = "ColumnsName"
             MyCombo.ValueMember = "ID"
@@ -110,6 +118,10 @@ Public Class Frm_ImportExcel
     End Sub
 
     Sub createTableOfItem()
+        If dtTableInformation IsNot Nothing Then
+            dtTableInformation.Rows.Clear()
+            Exit Sub
+        End If
         dtTableInformation = New DataTable()
         dtTableInformation.Columns.Add("ID", GetType(Int32))
         dtTableInformation.Columns.Add("ColumnsName", GetType(String))
