@@ -126,11 +126,12 @@ Public Class Frm_LanguageSetting
 
 
     ''' <summary>
-    ''' Runs on every close and resets the setup flag to "0", but only when Setup mass.txt exists.
+    ''' Runs on every close and resets the setup flag to "0", but only when Setup mass.txt exists
+    ''' and the close was not cancelled.
     ''' </summary>
     Private Sub Frm_LanguageSetting_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Dim getCurrentDirectory1 As String = System.IO.Directory.GetCurrentDirectory() + "\Setup mass.txt"
-        If IO.File.Exists(getCurrentDirectory1) Then
+        If Not e.Cancel AndAlso IO.File.Exists(getCurrentDirectory1) Then
             IO.File.Delete(getCurrentDirectory1)
             IO.File.Create(getCurrentDirectory1).Dispose()
             My.Computer.FileSystem.WriteAllText(System.IO.Directory.GetCurrentDirectory() + "\Setup mass.txt", "0", True)
