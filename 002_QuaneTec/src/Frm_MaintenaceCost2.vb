@@ -158,7 +158,7 @@ Public Class Frm_MaintenaceCost2
 
     End Sub
     Private Sub dg_MaintenaceCost_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dg_MaintenaceCost.CellClick
-        If e.RowIndex <> -1 Then
+        If e.RowIndex <> -1 AndAlso Not dg_MaintenaceCost.Rows(e.RowIndex).IsNewRow Then
             ' Row -1 is the header. The clicked row fills the inputs and sets _ID, which Edit and
             ' Delete use later.
             txtReceivedAmount.Text = CStr(dg_MaintenaceCost.CurrentRow.Cells("col_RecievedAmount").Value)
