@@ -1,4 +1,5 @@
 Imports System.ComponentModel
+Imports System.Globalization
 ''' <summary>
 ''' Checkout dialog that splits one sale's total across the payment types listed in the grid. Row 0
 ''' is treated as cash and row 5 as EBT throughout, so the payment-type source must list at least
@@ -97,7 +98,7 @@ Public Class Frm_MultiPayment2
                 lbltotalEBT.Visible = False
             End If
         Else
-            Total.Text = TotalInvWithTax.ToString("N2")
+            Total.Text = TotalInvWithTax.ToString("F2", CultureInfo.InvariantCulture)
             lbltotalEBT.Text = TotalEBTWithTax.ToString("N2")
             If Val(lbltotalEBT.Text) = 0 Then
                 lbl_totalETB.Visible = False
@@ -132,7 +133,7 @@ Public Class Frm_MultiPayment2
 
     ''' <summary>
     ''' Recomputes the amount due from the EBT row. If the EBT cell equals the full EBT amount,
-    ''' Total is left as already shown. Otherwise, with invoice 50.00 and EBT 15.00, Total becomes
+    ''' Total is the invoice less that amount. Otherwise, with invoice 50.00 and EBT 15.00, Total becomes
     ''' 35.00.
     ''' </summary>
     Private Sub ReValues()
@@ -140,6 +141,7 @@ Public Class Frm_MultiPayment2
             'EBT
             If Gv_multiPayment.Rows(5).Cells("col_Value").Value <> 0 Then
                 If Gv_multiPayment.Rows(5).Cells("col_Value").Value = TotalEBTWithoutTax Then
+                    Total.Text = Decimal.Subtract(TotalInvWithoutTax, TotalEBTWithoutTax).ToString(FormatDecimals)
                     Exit Sub
                 Else
                     Dim Deff As Decimal = TotalInvWithoutTax - Gv_multiPayment.Rows(5).Cells("col_Value").Value
@@ -147,12 +149,12 @@ Public Class Frm_MultiPayment2
                     Exit Sub
                 End If
             Else
-                Total.Text = TotalInvWithTax.ToString("N2")
+                Total.Text = TotalInvWithTax.ToString("F2", CultureInfo.InvariantCulture)
                 lbltotalEBT.Text = TotalEBTWithTax.ToString(FormatDecimals)
             End If
 
         Else
-            Total.Text = TotalPriceInvoic.ToString("N2")
+            Total.Text = TotalPriceInvoic.ToString("F2", CultureInfo.InvariantCulture)
             lbltotalEBT.Text = TotalETB.ToString(FormatDecimals)
         End If
 
@@ -224,7 +226,7 @@ Public Class Frm_MultiPayment2
             ' Other rows are capped at what remains: with Total 30 and 10 already entered, 25 is
             ' rejected.
             If Gv_multiPayment.CurrentRow.Cells("col_Id").Value <> 11 And Gv_multiPayment.CurrentRow.Cells("col_Id").Value <> 2 Then
-                If Convert.ToDouble(v_Enter) > Math.Abs(Val(Total.Text) - Sum) Then
+                If Convert.ToDouble(v_Enter) > Val(Total.Text) - Sum Then
                     Dim frm_Messages As New frm_Msg(SharedFunction.ChangeMessages("ValueMoreThanReqierd"), False, 0)
                     frm_Messages.ShowDialog()
                     frm_Messages.Dispose()
@@ -252,7 +254,6 @@ Public Class Frm_MultiPayment2
             SumNew += GetCellValue(IIf(IsNothing(Gv_multiPayment.Rows(loop1).Cells("col_Value").Value), "0", Gv_multiPayment.Rows(loop1).Cells("col_Value").Value.ToString))
         Next
 
-        SumNew -= IIf(Gv_multiPayment.Rows(5).Cells("col_Value").Value <> 0, Gv_multiPayment.Rows(5).Cells("col_Value").Value, 0)
         SumNew = SumNew - GetCellValue(IIf(IsNothing(Gv_multiPayment.Rows(5).Cells("col_Value").Value), "0", Gv_multiPayment.Rows(5).Cells("col_Value").Value.ToString))
 
         If Gv_multiPayment.CurrentRow.Cells("col_Id").Value = 11 Then    '---NO Cash---
@@ -268,7 +269,7 @@ Public Class Frm_MultiPayment2
             End If
         Else
             If Gv_multiPayment.CurrentRow.Cells("col_Id").Value <> 11 And Gv_multiPayment.CurrentRow.Cells("col_Id").Value <> 2 Then
-                If Convert.ToDouble(v_Enter) > Math.Abs(Val(Change.Text)) Then
+                If Convert.ToDouble(v_Enter) > Val(Total.Text) - (SumNew - Convert.ToDouble(v_Enter)) Then
                     Dim frm_Messages As New frm_Msg(SharedFunction.ChangeMessages("ValueMoreThanReqierd"), False, 0)
                     frm_Messages.ShowDialog()
                     frm_Messages.Dispose()
