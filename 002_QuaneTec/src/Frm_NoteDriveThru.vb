@@ -99,7 +99,11 @@ Public Class Frm_NoteDriveThru
             ' The tint always starts from the untinted image, so picking several colours in turn
             ' does not stack.
             Dim coloredImage As Bitmap = TintImage(originalImage, selectedColor)
+            Dim previousImage As Image = PictureBox1.Image
             PictureBox1.Image = coloredImage
+            If previousImage IsNot Nothing AndAlso previousImage IsNot originalImage Then
+                previousImage.Dispose()
+            End If
         End If
     End Sub
 
