@@ -69,11 +69,13 @@ Public Class Frm_OutDispatch
                 Console.Beep()
                 If DisplayMessagesMethod = 0 Or DisplayMessagesMethod = 2 Then
                     If InterfaceLanguage = InterfaceArabic Then
-                        Dim Frm_Msg As New frm_Msg("كلمة سر خاطئة  " & Environment.NewLine & "حاول مرة اخرى", False, 0)
-                        Frm_Msg.ShowDialog()
+                        Using Frm_Msg As New frm_Msg("كلمة سر خاطئة  " & Environment.NewLine & "حاول مرة اخرى", False, 0)
+                            Frm_Msg.ShowDialog()
+                        End Using
                     Else
-                        Dim Frm_Msg As New frm_Msg("Password is incorrect" & Environment.NewLine & "Please try again", False, 0)
-                        Frm_Msg.ShowDialog()
+                        Using Frm_Msg As New frm_Msg("Password is incorrect" & Environment.NewLine & "Please try again", False, 0)
+                            Frm_Msg.ShowDialog()
+                        End Using
                     End If
                 End If
                 Exit Sub
@@ -107,6 +109,9 @@ Public Class Frm_OutDispatch
         End If
         ' Each mouse-down adds the current row's index as text to Table1, duplicates included, and
         ' entries are never removed here.
+        If gvOrders.CurrentRow Is Nothing Then
+            Exit Sub
+        End If
         Table1.Rows.Add(gvOrders.CurrentRow.Index)
     End Sub
     Public Sub createTempTable()
