@@ -59,6 +59,7 @@ Public Class Frm_PointSettings2
             Me.Hide()
             Dim Frm As New Frm_SuperMarketSettings(Me)
             Frm.ShowDialog()
+            Frm.Dispose()
         End If
 
     End Sub
