@@ -40,9 +40,12 @@ Public Class Frm_PointsSupportNumbers
         ClearControls()
         txtAnyDesk.Focus()
         btn_StripSave.Enabled = True
-        ' The new id is the grid's row count. The grid also counts its blank add row, so 3 stored
-        ' rows give 4.
-        txtPointID.Text = Dg_SupportNumber.RowCount
+        ' The new id is one more than the highest id in the grid. The blank add row is skipped.
+        Dim maxId As Integer = 0
+        For Each r As DataGridViewRow In Dg_SupportNumber.Rows
+            If Not r.IsNewRow AndAlso IsNumeric(r.Cells("PoinID").Value) Then maxId = Math.Max(maxId, CInt(r.Cells("PoinID").Value))
+        Next
+        txtPointID.Text = (maxId + 1).ToString()
         txtArPointNm.Text = "نقطه " & txtPointID.Text
         txtAnyDeskPasword.Text = "<SUPPORT_PASSWORD>"
     End Sub
@@ -106,8 +109,8 @@ Public Class Frm_PointsSupportNumbers
 
     Private Sub AddPointInfoToServer(ByVal _conStrServer As String, ByVal Type As Integer)
         Try
-            ' CInt throws on an empty or non-numeric point id. The empty Catch then ends the save
-            ' with no message.
+            ' CInt throws on an empty or non-numeric point id. The Catch then ends the save
+            ' with a failure message.
             Dim RslInsertPointinCloud As Boolean = POSBuissnes.PointOfSales._SavePointInServer(_conStrServer, txtPointID.Text, txtArPointNm.Text, txtArPointNm.Text, 0, "", "", "", "", txtAnyDesk.Text.Trim, txtTeamViewer.Text.Trim, txtAnyDeskPasword.Text.Trim, Type, CInt(txtPointID.Text.Trim), lblOutLetId.Text, lblBranchID.Text)
             Dim Msg As frm_Msg
             If RslInsertPointinCloud Then
@@ -134,6 +137,8 @@ Public Class Frm_PointsSupportNumbers
                 Msg.ShowDialog()
             End If
         Catch ex As Exception
+            Dim MsgErr As New frm_Msg("لم تتم عملية الاضافه", False, 0)
+            MsgErr.ShowDialog()
         End Try
 
 
