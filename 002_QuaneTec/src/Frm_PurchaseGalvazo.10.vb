@@ -83,15 +83,15 @@ Partial Public Class Frm_PurchaseGalvazo
                         If Val(Val(Val(txtCost.Text) * Val(txtQuantity.Text) - Val(txtDiscountValue.Text) - (Val(txtCost.Text) * Val(txtQuantity.Text) - Val(txtDiscountValue.Text)) / (cmbTax.Text / 100 + 1)).ToString("0.00000").Substring(0, Val(Val(txtCost.Text) * Val(txtQuantity.Text) - Val(txtDiscountValue.Text) - (Val(txtCost.Text) * Val(txtQuantity.Text) - Val(txtDiscountValue.Text)) / (cmbTax.Text / 100 + 1)).ToString("0.00000").IndexOf("."))) - Val(Val(Val(txtCost.Text) * Val(txtQuantity.Text) - Val(txtDiscountValue.Text) - (Val(txtCost.Text) * Val(txtQuantity.Text) - Val(txtDiscountValue.Text)) / (cmbTax.Text / 100 + 1)).ToString("0.00000")) = 0 Then
                             lblTaxValue.Text = Val(Val(txtCost.Text) * Val(txtQuantity.Text) - Val(txtDiscountValue.Text) - (Val(txtCost.Text) * Val(txtQuantity.Text) - Val(txtDiscountValue.Text)) / (cmbTax.Text / 100 + 1))
                         Else
-                            lblTaxValue.Text = Val(Val(txtCost.Text) * Val(txtQuantity.Text) - Val(txtDiscountValue.Text) - (Val(txtCost.Text) * Val(txtQuantity.Text) - Val(txtDiscountValue.Text)) / (cmbTax.Text / 100 + 1))
+                            lblTaxValue.Text = Val(Val(txtCost.Text) * Val(txtQuantity.Text) - Val(txtDiscountValue.Text) - (Val(txtCost.Text) * Val(txtQuantity.Text) - Val(txtDiscountValue.Text)) / (cmbTax.Text / 100 + 1)).ToString("0.00000")
                         End If
 
                     Else
                         'Calculate Total with Tax 
                         If Val(txtDiscountPer.Text) > 0 And Val(txtDiscountPer.Text) <= 100 Then
-                            ' lblTaxValue still holds the tax from the previous call here. It is
-                            ' recomputed only further down, after the discount is settled.
-                            If Val(Val((Val(txtCost.Text) * Val(txtQuantity.Text) + Val(lblTaxValue.Text)) * Val(txtDiscountPer.Text) / 100).ToString("0.00000").Substring(0, Val((Val(txtCost.Text) * Val(txtQuantity.Text) + Val(lblTaxValue.Text)) * Val(txtDiscountPer.Text) / 100).ToString("0.00000").IndexOf("."))) - Val(Val((Val(txtCost.Text) * Val(txtQuantity.Text) + Val(lblTaxValue.Text)) * Val(txtDiscountPer.Text) / 100).ToString("0.00000")) = 0 Then
+                            ' The discount is taken off cost × quantity, before the tax, which is
+                            ' worked out further down on what is left.
+                            If Val(Val((Val(txtCost.Text) * Val(txtQuantity.Text)) * Val(txtDiscountPer.Text) / 100).ToString("0.00000").Substring(0, Val((Val(txtCost.Text) * Val(txtQuantity.Text)) * Val(txtDiscountPer.Text) / 100).ToString("0.00000").IndexOf("."))) - Val(Val((Val(txtCost.Text) * Val(txtQuantity.Text)) * Val(txtDiscountPer.Text) / 100).ToString("0.00000")) = 0 Then
                                 txtDiscountValue.Text = Val(Val(txtCost.Text) * Val(txtQuantity.Text) * Val(txtDiscountPer.Text) / 100)
                             Else
                                 txtDiscountValue.Text = Val(Val(txtCost.Text) * Val(txtQuantity.Text) * Val(txtDiscountPer.Text) / 100).ToString("0.00000")
@@ -102,9 +102,9 @@ Partial Public Class Frm_PurchaseGalvazo
                             fMsg.ShowDialog()
                         Else
                             If Val(txtDiscountValue.Text) > 0 Then
-                                ' The cap in this branch is cost × quantity plus that earlier tax.
-                                If Val(txtDiscountValue.Text) <= Val(txtCost.Text) * Val(txtQuantity.Text) + Val(lblTaxValue.Text) Then
-                                    If Val(Val(txtDiscountValue.Text) / (Val(txtCost.Text) * Val(txtQuantity.Text) + Val(lblTaxValue.Text)) * 100).ToString("0.00000").Substring(0, Val(Val(txtDiscountValue.Text) / (Val(txtCost.Text) * Val(txtQuantity.Text) + Val(lblTaxValue.Text)) * 100).ToString("0.00000").IndexOf(".")) - Val(Val(txtDiscountValue.Text) / (Val(txtCost.Text) * Val(txtQuantity.Text) + Val(lblTaxValue.Text)) * 100).ToString("0.00000") = 0 Then
+                                ' The cap in this branch is cost × quantity, as in the one above.
+                                If Val(txtDiscountValue.Text) <= Val(txtCost.Text) * Val(txtQuantity.Text) Then
+                                    If Val(Val(txtDiscountValue.Text) / (Val(txtCost.Text) * Val(txtQuantity.Text)) * 100).ToString("0.00000").Substring(0, Val(Val(txtDiscountValue.Text) / (Val(txtCost.Text) * Val(txtQuantity.Text)) * 100).ToString("0.00000").IndexOf(".")) - Val(Val(txtDiscountValue.Text) / (Val(txtCost.Text) * Val(txtQuantity.Text)) * 100).ToString("0.00000") = 0 Then
 
                                         txtDiscountPer.Text = Val(Val(txtDiscountValue.Text) / (Val(txtCost.Text) * Val(txtQuantity.Text)) * 100)
                                     Else
