@@ -224,6 +224,7 @@ Partial Public Class Frm_PurchaseGalvazo
             ' culture's decimal separator.
             Dim frm As New frm_PaymentVoucher(V_TransNo, V_SupplierNo, V_SupplierInvNo, V_DateDayCount, V_Net.ToString("0.000"))
             frm.ShowDialog()
+            frm.Dispose()
             frm = Nothing
             ' The fields are reset on both paths so the next invoice never reuses this supplier or
             ' amount.
