@@ -369,6 +369,14 @@ Partial Public Class Frm_PurchaseGalvazo
             Dim locX As Integer = 475
             Dim locY As Integer = 3
             Dim c As Integer = 0
+            For k As Integer = itemOfGroupPNL.Controls.Count - 1 To 0 Step -1
+                Dim oldCtl As Control = itemOfGroupPNL.Controls(k)
+                ' The designer's own controls of the panel are used later; they are only removed.
+                If oldCtl Is btnDiscount OrElse oldCtl Is btnService OrElse oldCtl Is lblSERVICETOTAL Then Continue For
+                Dim oldImg As Image = oldCtl.BackgroundImage
+                oldCtl.Dispose()
+                If oldImg IsNot Nothing Then oldImg.Dispose()
+            Next
             itemOfGroupPNL.Controls.Clear()
             If dt.Rows.Count <> 0 Then
                 Dim c2 As New Integer
