@@ -41,7 +41,7 @@ Partial Public Class Frm_PurchaseGalvazo
         Dim dTable As DataTable
         Dim dtTaxesItems As DataTable
         ' Any exception in this block skips every later step in it, including the invoice number
-        ' proposal, and is silently swallowed.
+        ' proposal, and is shown to the user.
         Try
             With cmbInvoiceTax
                 .Items.Add(ChangeMessages("TaxableInvoice"))
@@ -169,7 +169,7 @@ Partial Public Class Frm_PurchaseGalvazo
             txtTransNo.Text = Val(Purchase.GetMaxPurchaseNo) + 1
             txtTransNo.Select()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
 
@@ -228,14 +228,16 @@ Partial Public Class Frm_PurchaseGalvazo
 
     End Sub
     ''' <summary>
-    ''' The whole method is one Try. A bad or missing setting stops every later assignment,
-    ''' including OrderNumberingMethode (87) and the price-type columns (92). Colours are stored as
+    ''' The colours and clock labels sit in their own Try, so a bad colour only skips the later
+    ''' colours; OrderNumberingMethode (87) and the price-type columns (92) are still set. Colours are stored as
     ''' ARGB integers.
     ''' </summary>
     Private Sub fillFromColors()
         Try
             bCompUnderTaxStatuse = Company.bCompUnderTaxStatuse()
             arrSetting = programsettings.GetAllSettings(PointNumber, CompID, LocalBranchNo)
+            OrderNumberingMethode = arrSetting(87).ToString()
+            Try
             Panel5.BackColor = Color.FromArgb(CInt(arrSetting(57).ToString()))
             GV_InformationOFOrders.BackgroundColor = Color.FromArgb(arrSetting(81).ToString())
             GV_InformationOFOrders.RowsDefaultCellStyle.ForeColor = Color.FromArgb(arrSetting(58).ToString())
@@ -288,7 +290,6 @@ Partial Public Class Frm_PurchaseGalvazo
             lbl_Date1.ForeColor = Color.FromArgb(arrSetting(72).ToString())
             lbl_DayName.ForeColor = Color.FromArgb(arrSetting(72).ToString())
             CB_CostWithOutTax.ForeColor = Color.FromArgb(arrSetting(72).ToString())
-            OrderNumberingMethode = arrSetting(87).ToString()
             lbl_Store.ForeColor = Color.FromArgb(arrSetting(72).ToString())
             lbl_TransType.ForeColor = Color.FromArgb(arrSetting(72).ToString())
             lbl_ToStore.ForeColor = Color.FromArgb(arrSetting(72).ToString())
@@ -311,6 +312,10 @@ Partial Public Class Frm_PurchaseGalvazo
             Else
                 lbl_Time.Text &= ":0" & Date.Now.Minute
             End If
+
+            Catch ex As Exception
+
+            End Try
 
             ' Setting 92 equal to 0 means prices include tax. The with-tax unit price column is
             ' shown and Column2 is hidden.
@@ -365,6 +370,9 @@ Partial Public Class Frm_PurchaseGalvazo
         ' click.
         itemOfGroupPNL.Visible = False
     End Sub
+    Private prevGroupButton As Button
+    Private prevGroupFont As System.Drawing.Font
+    Private prevGroupBackColor As Color
     Private Sub DynamicButtonGroup_Click(sender As Object, e As EventArgs)
         Try
             Dim buttonGroup As New Button
@@ -375,17 +383,27 @@ Partial Public Class Frm_PurchaseGalvazo
             For Each b As Control In groupItemPNL.Controls
                 If TypeOf b Is Button Then
                     Dim groupButton As Button = CType(b, Button)
-                    ' Only FlatStyle and TextAlign are reset on the other buttons. A previously
-                    ' clicked group keeps the font and back colour it was given below.
+                    ' FlatStyle and TextAlign are reset on the other buttons. A previously
+                    ' clicked group gets back the font and back colour it had before.
                     If b.Name <> ButtonGroupID Then
                         groupButton.FlatStyle = FlatStyle.Popup
                         groupButton.TextAlign = ContentAlignment.BottomCenter
+                        If groupButton Is prevGroupButton Then
+                            groupButton.Font = prevGroupFont
+                            groupButton.BackColor = prevGroupBackColor
+                            prevGroupButton = Nothing
+                        End If
                     Else
                         groupButton.TextAlign = ContentAlignment.MiddleCenter
                         groupButton.FlatStyle = FlatStyle.Flat
                     End If
                 End If
             Next
+            If buttonGroup IsNot prevGroupButton Then
+                prevGroupButton = buttonGroup
+                prevGroupFont = buttonGroup.Font
+                prevGroupBackColor = buttonGroup.BackColor
+            End If
             buttonGroup.Font = New System.Drawing.Font("Aharoni", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
             buttonGroup.BackColor = Color.FromArgb(CInt(arrSetting(67).ToString()))
             ' This resets the item selection each time a new group is opened.
