@@ -21,7 +21,7 @@ Partial Public Class Frm_PurchaseGalvazo
 
             dtsAllTable.Tables(0).Dispose()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
@@ -70,11 +70,11 @@ Partial Public Class Frm_PurchaseGalvazo
 
                         Dim oInvoice As New POSBuissnes.Invoice
 
-                        ' This reads Rows(0) of the reservation, so nR_ID must match an existing
-                        ' table when the time counter is used.
+                        ' This reads Rows(0) of the reservation only when the lookup found the
+                        ' table.
                         If TypeOfSystemIsRestaurant = WithTimeCounter Then 'All changing in the field we must update the time
                             Dim dt As DataTable = POSBuissnes.ReservationTables.Get_ReservationTableInformation(nR_ID)
-                            POSBuissnes.PrintCrystalReport.SetTheParameterForInternalCrystalReportsWithTime(dt.Rows(0).Item("C_Name"), dt.Rows(0).Item("R_TableNumber"), dt.Rows(0).Item("R_Name"), nR_ID)
+                            If dt.Rows.Count > 0 Then POSBuissnes.PrintCrystalReport.SetTheParameterForInternalCrystalReportsWithTime(dt.Rows(0).Item("C_Name"), dt.Rows(0).Item("R_TableNumber"), dt.Rows(0).Item("R_Name"), nR_ID)
                             POSBuissnes.ReservationTables.Update_ReservationTableData(nR_ID, 0, False, "", "")
 
                         End If
@@ -121,7 +121,8 @@ Partial Public Class Frm_PurchaseGalvazo
 
                             ' This runs for every time-counter clear, including when nR_ID is -1.
                             POSBuissnes.ReservationTables.Update_ReservationTableData(nR_ID, 0, False, "", "")
-                            dtReservationTableInformation.Dispose()
+                            ' The table is read only above, for a selected table.
+                            If dtReservationTableInformation IsNot Nothing Then dtReservationTableInformation.Dispose()
                         End If
 
                         MoneyRequiredRet()
@@ -147,9 +148,9 @@ Partial Public Class Frm_PurchaseGalvazo
 
             End If
 
-            ' The confirmation appears only while no printed item was found, and its default
-            ' button is Cancel.
-            If (isAllowToClearGV = True) Then
+            ' The confirmation appears only while no printed item was found and no table is still
+            ' selected, and its default button is Cancel.
+            If (isAllowToClearGV = True AndAlso nR_ID = -1) Then
 
                 If (MessageBox.Show(IIf(InterfaceLanguage = InterfaceEnglish, "Are you sure you want to delete all items?", "هل انت متاكد من حذف جميع المواد المدرجة ؟"), IIf(InterfaceLanguage = InterfaceEnglish, "Purchases Invoice", "فاتورة المبيعات"), MessageBoxButtons.OKCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.OK) Then
 
