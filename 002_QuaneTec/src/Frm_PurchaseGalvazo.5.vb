@@ -38,12 +38,14 @@ Partial Public Class Frm_PurchaseGalvazo
                 If Not IsDate(mtxtTransDate.Text) Then
                     Dim frs As New frm_Msg(ChangeMessages("PleaseInterVoucherDate"), False, 0)
                     frs.ShowDialog()
+                    AllowToSaveInvoice = True
                     Exit Sub
                 End If
 
                 If tbSupplierInvoiceNumber.Text.Trim = "" Then
                     Dim frs As New frm_Msg(ChangeMessages("PleaseInterSupplierInvoice"), False, 0)
                     frs.ShowDialog()
+                    AllowToSaveInvoice = True
                     Exit Sub
 
                 End If
@@ -202,6 +204,8 @@ Partial Public Class Frm_PurchaseGalvazo
 
                             Dim fs As New frm_Msg(ChangeMessages("Unabletoaddtothedatabasepleasecheckofficial"), False, 0)
                             fs.ShowDialog()
+                            AllowToSaveInvoice = True
+                            Exit Sub
                         End If
 
                     Else
@@ -298,6 +302,8 @@ Partial Public Class Frm_PurchaseGalvazo
 
                             Dim fs As New frm_Msg(ChangeMessages("Unabletoaddtothedatabasepleasecheckofficial"), False, 0)
                             fs.ShowDialog()
+                            AllowToSaveInvoice = True
+                            Exit Sub
                         End If
                     End If
 
@@ -344,8 +350,8 @@ Partial Public Class Frm_PurchaseGalvazo
 
             End If
 
-            ' Runs even when nothing was saved. It marks the held invoice as released and deletes
-            ' its held lines.
+            ' Runs also when there was nothing to save. It marks the held invoice as released and
+            ' deletes its held lines.
             If HoldNumber > 0 Then
                 oHold_Table.hHold_Number = HoldNumber
                 oHold_Table.hHold_Status = False
@@ -382,10 +388,11 @@ Partial Public Class Frm_PurchaseGalvazo
             txtTransNo.Text = Val(Purchase.GetMaxPurchaseNo) + 1
             txtTransNo.Select()
         Catch ex As Exception
-
+            AllowToSaveInvoice = True
+            Dim fs As New frm_Msg(ChangeMessages("Unabletoaddtothedatabasepleasecheckofficial"), False, 0)
+            fs.ShowDialog()
         End Try
-        ' Runs whether or not the block above ended in a caught exception, since that handler does
-        ' nothing.
+        ' Runs whether or not the block above ended in a caught exception.
         If Not TimerIsDoneG Then
 
             CreateGroupAndAddToPanel()
