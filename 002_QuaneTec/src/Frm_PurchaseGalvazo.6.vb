@@ -210,7 +210,7 @@ Partial Public Class Frm_PurchaseGalvazo
                             dRow("TaxV") = 0
 
                             dRow("DiscountV") = DtSlaveTable(i).Item("Item_Cost") * Val(DtSlaveTable(i).Item("Qty")) * Val(DiscounPerc / 100.0)
-                            dRow("TotalPrice") = (DtSlaveTable(i).Item("Item_Cost") * (Val(DtSlaveTable(i).Item("Qty")) + ServiceValue)) - dRow("DiscountV")
+                            dRow("TotalPrice") = (DtSlaveTable(i).Item("Item_Cost") * Val(DtSlaveTable(i).Item("Qty"))) + ServiceValue - dRow("DiscountV")
                         Else
                             ' Cost includes tax, so the tax is extracted. Example: cost 11.5, qty
                             ' 2, no discount, tax 15% gives a gross of 23, a net of 20, TaxV 3 and
@@ -249,7 +249,7 @@ Partial Public Class Frm_PurchaseGalvazo
 
 
                         If CB_CostWithOutTax.Checked Then
-                            dRow("UnitPriceWithTDS") = (ProductPrice - DiscounValue + ServiceValue) * (TaxPerc + 1)
+                            dRow("UnitPriceWithTDS") = (ProductPrice - DiscounValue + ServiceValue) * (TaxPerc / 100.0 + 1)
                             dRow("SalePrice") = DtSlaveTable(i).Item("Item_Cost")
                         Else
                             dRow("UnitPriceWithTDS") = (ProductPrice - DiscounValue + ServiceValue)
@@ -278,9 +278,9 @@ Partial Public Class Frm_PurchaseGalvazo
                         End Try
 
                         If GV_InformationOFOrders.Rows.Count > 0 Then
-                            ' IndexRow continues from the last grid row plus one. The first line
-                            ' gets 1.
-                            dRow("IndexRow") = dtsAllTable.Tables(0).Rows(GV_InformationOFOrders.Rows.Count - 1)("IndexRow") + 1
+                            ' IndexRow continues from the newest row, which sits at the top, plus
+                            ' one. The first line gets 1.
+                            dRow("IndexRow") = dtsAllTable.Tables(0).Rows(0)("IndexRow") + 1
                         Else
                             dRow("IndexRow") = 1
                         End If
