@@ -83,9 +83,10 @@ Partial Public Class Frm_PurchaseGalvazo
                         Try
                             DT = oPur.dtGetItemsInformation("", tbBarCode.Text, StoreNo, SalePriceType, CompanyIncludeTax)
                         Catch ex As Exception
-                            ' A failed lookup stops the remaining selected rows, but items already
-                            ' added stay in the grid.
-                            Return
+                            ' A failed lookup shows a message and skips only that row; the
+                            ' remaining selected rows are still added.
+                            MessageBox.Show(ex.Message)
+                            Continue For
                         End Try
                         ' When no row is found, cost, item name and tax keep whatever the previous
                         ' item left in them.
@@ -195,8 +196,9 @@ Partial Public Class Frm_PurchaseGalvazo
                         Console.Beep()
                         Console.Beep()
                         Console.Beep()
-                        Dim msg As New frm_Msg(ChangeMessages("Incorrectpasswordpleasetryagain"), False, 0)
-                        msg.ShowDialog()
+                        Using msg As New frm_Msg(ChangeMessages("Incorrectpasswordpleasetryagain"), False, 0)
+                            msg.ShowDialog()
+                        End Using
                     End If
                 End If
                 frm.Dispose()
@@ -204,9 +206,9 @@ Partial Public Class Frm_PurchaseGalvazo
         End If
     End Sub
     Public Sub FindTotalPriceItemOfNonComboForTheDiscount()
-        ' With no rows the previous total is kept, not reset to 0.
+        ' With no rows the total is reset to 0.
+        dTotalPriceItemOfNonCombo = 0
         If dtsAllTable.Tables(0).Rows.Count > 0 Then
-            dTotalPriceItemOfNonCombo = 0
             For i = 0 To dtsAllTable.Tables(0).Rows.Count - 1
                 ' Rows whose name starts with "*C", "D*" or "DA_" are left out. Rows 10 × 3 plus a
                 ' "*C" row 5 × 1 total 30.
