@@ -121,9 +121,9 @@ Partial Public Class Frm_PurchaseGalvazo
 
                                                         Dim resPrice As String = frm_Price.returnVlue.ToString()
 
-                                                        ' A non-numeric entry makes CDbl throw, which also
-                                                        ' lands in the Catch below. That Catch only changes
-                                                        ' a line whose name matches.
+                                                        ' A non-numeric entry makes CDbl throw. The Catch
+                                                        ' below does not take that exception, so no line is
+                                                        ' changed.
                                                         If CDbl(resPrice) > 0 Then
                                                             If CB_CostWithOutTax.Checked Then
 
@@ -199,9 +199,9 @@ Partial Public Class Frm_PurchaseGalvazo
                                                 GV_InformationOFOrders.Rows(0).Selected = True
                                                 dMaxDiscountForSelectedItem = ProductPrice
 
-                                            Catch ex As Exception
-                                                ' Merge path, reached by the deliberate throw or by
-                                                ' any failure above. It matches on ItemName only,
+                                            Catch ex As Exception When ex.Message = "Exception in Throw Exception With Catch"
+                                                ' Merge path, reached only by the deliberate throw
+                                                ' above. It matches on ItemName only,
                                                 ' not barcode, and updates only the first match.
                                                 For i = 0 To dtsAllTable.Tables(0).Rows.Count - 1
 
@@ -256,8 +256,9 @@ Partial Public Class Frm_PurchaseGalvazo
 
                                             ' An empty lookup for the chosen barcode is reported
                                             ' to the user as the database being unreachable.
-                                            Dim frm_1 As New frm_Msg(ChangeMessages("DataBaseIsNOTavailablePleaseMakesuretheNetworkisconnected"), False, 0)
-                                            frm_1.ShowDialog()
+                                            Using frm_1 As New frm_Msg(ChangeMessages("DataBaseIsNOTavailablePleaseMakesuretheNetworkisconnected"), False, 0)
+                                                frm_1.ShowDialog()
+                                            End Using
 
                                         End If
 
@@ -284,10 +285,10 @@ Partial Public Class Frm_PurchaseGalvazo
                                 Dim iRowIndex As Integer = 0
                                 For i = 0 To dtsAllTable.Tables(0).Rows.Count - 1
 
-                                    ' Matching uses the Arabic description P_ADesc. Under the
-                                    ' English interface, lines are named from P_EDesc, so they
-                                    ' match here only when both descriptions are equal.
-                                    If dtsAllTable.Tables(0).Rows(i)("ItemName") = dtItem(0)("P_ADesc") AndAlso dtsAllTable.Tables(0).Rows(i)("Barcode") = dtItem(0)("P_Barcode") Then
+                                    ' Matching uses the description of the interface language,
+                                    ' P_ADesc or P_EDesc, the same one the lines are named
+                                    ' from.
+                                    If dtsAllTable.Tables(0).Rows(i)("ItemName") = If(InterfaceLanguage = InterfaceArabic, dtItem(0)("P_ADesc"), dtItem(0)("P_EDesc")) AndAlso dtsAllTable.Tables(0).Rows(i)("Barcode") = dtItem(0)("P_Barcode") Then
                                         ProductPrice = dtsAllTable.Tables(0).Rows(i)("SalePrice")
                                         bIsItemAlreadyFound = True
                                         iRowIndex = i
@@ -422,11 +423,10 @@ Partial Public Class Frm_PurchaseGalvazo
                             newR("ExpairyDate") = dtItem(0)("ExpairyDate")
                             newR("Bouns") = dtItem(0)("Bouns")
 
-                            ' The grid row count is used to index the table, which assumes both
-                            ' hold the same number of rows. The new IndexRow is one more than the
-                            ' IndexRow of the row at that last position, or 1 for an empty grid.
+                            ' The new IndexRow is one more than the largest IndexRow in the
+                            ' table, or 1 for an empty grid.
                             If GV_InformationOFOrders.Rows.Count > 0 Then
-                                newR("IndexRow") = dtsAllTable.Tables(0).Rows(GV_InformationOFOrders.Rows.Count - 1)("IndexRow") + 1
+                                newR("IndexRow") = dtsAllTable.Tables(0).Compute("MAX(IndexRow)", "") + 1
                             Else
                                 newR("IndexRow") = 1
                             End If
