@@ -29,6 +29,7 @@ Public Class Frm_Region
             FillDrivers()
             fillBranches()
             FillPrinter()
+            FillTaxValueCombos(Cmd_Tax)
             ' Setting txt_No below fires txt_No_TextChanged, which assigns SelectedValue on the
             ' city, driver and branch combos, so those combos must be bound above first.
             If Not (m_CityId = -1) Then
@@ -39,13 +40,12 @@ Public Class Frm_Region
             If Not (RegionId = -1) Then
                 txt_No.Text = RegionId
             End If
-            FillTaxValueCombos(Cmd_Tax)
             FillZipCode(txt_No.Text)
             ChangeToolStripLanguage(ToolStrip2)
             Load_TreeRegion()
             ChangeLanguage(Me)
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -504,7 +504,11 @@ Public Class Frm_Region
     ''' record by setting txt_No, which fires txt_No_TextChanged.
     ''' </summary>
     Private Sub TreeRegion_AfterSelect(sender As Object, e As TreeViewEventArgs) Handles TreeRegion.AfterSelect
-        FillZipCode(TreeRegion.SelectedNode.Tag)
+        If TreeRegion.SelectedNode.Level() = 1 Then
+            FillZipCode(TreeRegion.SelectedNode.Tag)
+        Else
+            Cmd_ZIPCODE.DataSource = Nothing
+        End If
         Dim dt As DataTable = POSBuissnes.Region.selectRegion_ByID(TreeRegion.SelectedNode.Tag)
 
         If TreeRegion.SelectedNode.Level() = 0 Then
