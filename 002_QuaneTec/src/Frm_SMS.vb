@@ -90,6 +90,7 @@ Public Class Frm_SMS
             End If
             ' 0 is success, -1 a duplicate name, 1 a failure.
             If (x = 0) Then
+                Me.ID = 1
                 Dim Msg As New frm_Msg(ChangeMessages("SaveComplitedSuccesfully"), False, 0)
 
                 Msg.ShowDialog()
@@ -103,7 +104,8 @@ Public Class Frm_SMS
                 Return
             End If
         Catch ex As Exception
-
+            Dim Msg As New frm_Msg(ChangeMessages("SaveFail"), False, 0)
+            Msg.ShowDialog()
         End Try
 
     End Sub
@@ -136,12 +138,14 @@ Public Class Frm_SMS
                 If ds.Tables(0).Rows(i).Item("Cust_Phone") Is System.DBNull.Value Then
                 Else
                     ' The phone goes through Int64, so leading zeros drop ("0501234567" becomes
-                    ' "501234567"), and a non-numeric value throws out of the whole loop, so no
-                    ' later customer is sent to.
-                    mobileNo = Convert.ToInt64(ds.Tables(0).Rows(i).Item("Cust_Phone").ToString)
+                    ' "501234567"), and a non-numeric value is skipped so later customers are
+                    ' still sent to.
+                    Dim phoneNo As Long
+                    If Not Long.TryParse(ds.Tables(0).Rows(i).Item("Cust_Phone").ToString, phoneNo) Then Continue For
+                    mobileNo = phoneNo.ToString()
                     ' mobile_number is the key text followed directly by the phone digits, e.g.
                     ' key "966" and phone 501234567 give 966501234567.
-                    fullLink = (txt_Link.Text.Trim() + "?login_name=YOUR_LOGIN_NAME&login_password=YOUR_PASSWORD&msg=" + txt_MsgText.Text.Trim() + "&mobile_number=" + txt_KeyNo.Text.Trim()) & mobileNo & "&from=YOUR_SENDER_ID%20&charset=windows-1256&unicode=0"
+                    fullLink = (txt_Link.Text.Trim() + "?login_name=YOUR_LOGIN_NAME&login_password=YOUR_PASSWORD&msg=" + Uri.EscapeDataString(txt_MsgText.Text.Trim()) + "&mobile_number=" + txt_KeyNo.Text.Trim()) & mobileNo & "&from=YOUR_SENDER_ID%20&charset=windows-1256&unicode=0"
                     lnkrequest = Net.WebRequest.Create(fullLink)
                     ' Only one response is held at a time; the one kept after the loop is the last
                     ' customer's.
@@ -150,10 +154,16 @@ Public Class Frm_SMS
                 End If
             Next
             ' If no row has a phone, no request is made and lnkresponse is still Nothing here.
-            MessageBox.Show("Response: " & lnkresponse.StatusDescription)
-            lnkresponse.Close()
+            If lnkresponse Is Nothing Then
+                MessageBox.Show("No message was sent.")
+            Else
+                MessageBox.Show("Response: " & lnkresponse.StatusDescription)
+                lnkresponse.Close()
+            End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
+        Finally
+            If lnkresponse IsNot Nothing Then lnkresponse.Close()
         End Try
     End Sub
     Sub EnabledControls()
