@@ -83,7 +83,7 @@ Public Class Frm_SalesManInfo
 
     Private Sub btnDelete_Click(sender As Object, e As EventArgs) Handles btn_StripDelete.Click
         DeleteItem()
-        EnableBtnChange()
+        disableBtnChange()
         txtSalesManNo.Enabled = True
         Clear()
 
@@ -95,6 +95,9 @@ Public Class Frm_SalesManInfo
 
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btn_StripSave.Click
         Dim RecordEffect As Integer = 0
+        If Valdation() = -1 Then
+            Exit Sub
+        End If
 
         Dim ObjSalesMan As New SelseMan
 
@@ -177,7 +180,7 @@ Public Class Frm_SalesManInfo
     Private Function Valdation() As Integer
         If Trim(txtSalesManName.Text) = "" Then
             Return -1
-        ElseIf txtSalesManNo.Text = "" Or txtSalesManNo.Text = 0 Then
+        ElseIf txtSalesManNo.Text = "" OrElse txtSalesManNo.Text = 0 Then
             Return -1
         ElseIf txtCommission.Text = "" Then
             Return -1
@@ -207,9 +210,12 @@ Public Class Frm_SalesManInfo
         If Flag = 2 Or Flag = 3 Then
 
             Dim ObjSalesMan As New SelseMan
-            ObjSalesMan.SelseManNO = CmbSalesMan.SelectedValue
+            ObjSalesMan.SelseManNO = Val(txtSalesManNo.Text)
             Dim tb As DataTable = ObjSalesMan.getAllSelseMan
-            ' Rows(0) assumes the lookup returned at least one row.
+            ' A number that no salesman has (or 0, which lists them all) leaves the fields alone.
+            If tb.Rows.Count = 0 Or ObjSalesMan.SelseManNO = 0 Then
+                Exit Sub
+            End If
             txtSalesManNo.Text = tb.Rows(0)("SelseManNO")
             txtSalesManName.Text = tb.Rows(0)("SelseManName").ToString
             txtCommission.Text = tb.Rows(0)("Commission")
