@@ -31,7 +31,7 @@ Public Class Frm_SearchTrans
                 gv_Data.DataSource = tblTrans
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub gv_Data_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles gv_Data.CellDoubleClick
@@ -39,18 +39,18 @@ Public Class Frm_SearchTrans
             ' RowIndex -1 is the header row.
             If e.RowIndex > -1 Then
                 ' Cells are found by column Name, not DataPropertyName. A value that fails
-                ' conversion is swallowed and leaves the dialog open.
+                ' conversion is reported and leaves the dialog open.
                 ID = gv_Data.Rows(e.RowIndex).Cells("Col_TransID").Value
                 dDate = gv_Data.Rows(e.RowIndex).Cells("Col_CreateDate").Value
                 FromStore = gv_Data.Rows(e.RowIndex).Cells("Col_FromStore").Value
                 ToStore = gv_Data.Rows(e.RowIndex).Cells("Col_ToStore").Value
-                Note = gv_Data.Rows(e.RowIndex).Cells("Col_Note").Value
+                Note = Convert.ToString(gv_Data.Rows(e.RowIndex).Cells("Col_Note").Value)
                 ' Set before Close so ShowDialog returns OK.
                 Me.DialogResult = DialogResult.OK
                 Me.Close()
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 End Class
