@@ -45,8 +45,8 @@ Public Class Frm_SuperMarketSettings
 
 
     Private Sub FillDataSettings()
-        ' On load, settings are always read for point 1, whatever point is later chosen.
-        arrSetting = POSBuissnes.programsettings.GetAllSettings(1, variables.CompID, variables.LocalBranchNo)
+        ' Settings are read for the point selected in cmdPoints.
+        arrSetting = POSBuissnes.programsettings.GetAllSettings(cmdPoints.SelectedValue.ToString, variables.CompID, variables.LocalBranchNo)
         cmdActivityKP.Items.Clear()
         cmdActivityKP.Items.Add(SharedFunction.ChangeMessages("ddlActive"))
         cmdActivityKP.Items.Add(SharedFunction.ChangeMessages("ddlNonActive"))
@@ -60,7 +60,7 @@ Public Class Frm_SuperMarketSettings
 
         ' This throws if dtAllPointInformation returns no rows. It must run after the DataSource
         ' is bound in Load.
-        cmdPoints.SelectedIndex = 0
+        If cmdPoints.SelectedIndex = -1 Then cmdPoints.SelectedIndex = 0
         cmdTypeOfPriceIP.Items.Clear()
 
         cmdTypeOfPriceIP.Items.Add(SharedFunction.ChangeMessages("ddlPriceWithTaxInvoice"))
@@ -96,6 +96,10 @@ Public Class Frm_SuperMarketSettings
         Dim iteString As String
         Dim namesplitor As Array
         Dim tempoint As Integer = -1
+        cmdPrinterNameKP.Items.Clear()
+        cmdPrinterName.Items.Clear()
+        cmbA4PrinterName.Items.Clear()
+        cmdTagPrinterName.Items.Clear()
         cmbA4PrinterName.SelectedIndex = -1
         cmdPrinterNameKP.SelectedIndex = -1
 
@@ -104,7 +108,7 @@ Public Class Frm_SuperMarketSettings
         For Each iteString In Drawing.Printing.PrinterSettings.InstalledPrinters
             namesplitor = Split(iteString, "\")
             Dim iteshower = namesplitor.Length - 1
-            Dim newprintername As String
+            Dim newprintername As String = iteString
 
 
             tempoint = tempoint + 1
@@ -124,9 +128,10 @@ Public Class Frm_SuperMarketSettings
             End If
         Next
         ' Selecting index 0 throws if no printers are installed, since the four lists stay empty.
-        cmbA4PrinterName.SelectedIndex = 0
-        cmdPrinterNameKP.SelectedIndex = 0
-        cmdPrinterName.SelectedIndex = 0
+        ' A stored printer that is no longer installed leaves the first printer selected.
+        cmbA4PrinterName.SelectedIndex = Math.Max(0, cmbA4PrinterName.Items.IndexOf(arrSetting(127).ToString))
+        cmdPrinterNameKP.SelectedIndex = Math.Max(0, cmdPrinterNameKP.Items.IndexOf(arrSetting(13).ToString))
+        cmdPrinterName.SelectedIndex = Math.Max(0, cmdPrinterName.Items.IndexOf(arrSetting(52).ToString))
         cmdTagPrinterName.SelectedIndex = 0
 
         ' NumericUpDown throws when Value is outside Minimum..Maximum. That range is 1..365 here
@@ -154,8 +159,10 @@ Public Class Frm_SuperMarketSettings
 
 
         nudReturnPairod.Value = CInt(arrSetting(129))
+        nudNoOfCopy.Value = CInt(arrSetting(131))
+        nudNoOfCopy2.Value = CInt(arrSetting(167))
         cb_ReturnInvoiceByCasheir.Checked = CBool(arrSetting(169))
-        cb_ReturnFromInvoice.Checked = CBool(arrSetting(169))
+        cb_ReturnFromInvoice.Checked = CBool(arrSetting(130))
         cb_PrintReturn.Checked = CBool(arrSetting(202))
         txt_Delivery.Text = arrSetting(165)
         txt_Delivery2.Text = arrSetting(166)
@@ -166,6 +173,7 @@ Public Class Frm_SuperMarketSettings
         cmbTypeOfInvoiceLastPrint.Items.Add(SharedFunction.ChangeMessages("ddlPriceWithoutTaxInvoice"))
         cmbTypeOfInvoiceLastPrint.Items.Add(SharedFunction.ChangeMessages("ddlPriceWithTaxInvoice"))
         cmbTypeOfInvoiceLastPrint.SelectedIndex = 1
+        If arrSetting(45) = 1 Then cmbTypeOfInvoiceLastPrint.SelectedIndex = 0
         CB_ViewSaleForAllPoints.Checked = arrSetting(198)
 
         cmbPerformaInvoiceType.Items.Clear()
@@ -224,8 +232,12 @@ Public Class Frm_SuperMarketSettings
 
     End Sub
 
+    Private Sub cmdPoints_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles cmdPoints.SelectionChangeCommitted
+        FillDataSettings()
+    End Sub
+
     Private Sub btn_Next_Click(sender As Object, e As EventArgs) Handles btn_Next.Click
-        ' Any exception ends the save with no message. Settings already written by earlier
+        ' Any exception ends the save and shows its message. Settings already written by earlier
         ' SaveSetting calls stay saved, and the next step is not opened.
         Try
 
@@ -249,8 +261,8 @@ Public Class Frm_SuperMarketSettings
                 ElseIf cmdActivityKP.SelectedIndex = 0 Then
                     ActivityForKitchen = 1
                 End If
-                ' A null SelectedItem here throws, and the Catch below turns that into a silent
-                ' stop.
+                ' A null SelectedItem here throws, and the Catch below shows the message and
+                ' stops.
                 printerNameForKitchen = cmdPrinterNameKP.SelectedItem.ToString
 
 
@@ -321,7 +333,8 @@ Public Class Frm_SuperMarketSettings
             obj_frm_CompanyInfoSetting = New frm_CompanyInfoSetting(Me)
             obj_frm_CompanyInfoSetting.ShowDialog()
         Catch ex As Exception
-
+            Dim frmErrMsg As New frm_Msg(ex.Message, False, 0)
+            frmErrMsg.ShowDialog()
         End Try
 
 
