@@ -44,7 +44,8 @@ Public Class Frm_TranBranch
             Next
 
         Catch ex As Exception
-
+            GV_QtyStoreandInvoice.Rows.Clear()
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -52,7 +53,11 @@ Public Class Frm_TranBranch
         Dim dtCommpBracnh As DataTable
         Try
             dtCommpBracnh = Branchs.GetBranchsInformationsToTransferPoint2(CInt(cmbAllStores.SelectedValue), variables.CompID)
-        Catch ex As Exception : Exit Sub : End Try
+        Catch ex As Exception : MessageBox.Show(ex.Message) : Exit Sub : End Try
+        If dtCommpBracnh Is Nothing OrElse dtCommpBracnh.Rows.Count = 0 Then
+            MessageBox.Show(ChangeMessages("BranchNotDefined"))
+            Exit Sub
+        End If
         For i As Integer = 0 To dtCommpBracnh.Rows.Count - 1
             Cs = "Data Source=" & dtCommpBracnh.Rows(i)("InstanceName").ToString & ";User Id=sa;Password=" & dtCommpBracnh.Rows(i)("Password").ToString & ";Connect Timeout=45;Initial Catalog=" & dtCommpBracnh.Rows(i)("DataBaseName").ToString & ";"
         Next
