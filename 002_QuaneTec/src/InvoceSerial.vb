@@ -14,7 +14,7 @@ Public Class InvoceSerial
                 If dsSerial.Tables(0).Rows.Count > 0 Then
                     Dim i As Integer
                     For i = 0 To dsSerial.Tables(0).Rows.Count - 1
-                        If dsSerial.Tables(0).Rows(i).Item("SerialNo") = txtSerialNo.Text Then
+                        If dsSerial.Tables(0).Rows(i).Item("SerialNo") = txtSerialNo.Text.Trim Then
                             MsgBox("تم الادخال من قبل")
                             Return
                         End If
@@ -62,8 +62,13 @@ Public Class InvoceSerial
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Try
-            ' The table is rebuilt only from the grid, which holds just this product's serials.
-            dsSerial.Tables(0).Rows.Clear()
+            ' Only this product's rows are rebuilt from the grid, which holds just this product's serials.
+            Dim r As Integer
+            For r = dsSerial.Tables(0).Rows.Count - 1 To 0 Step -1
+                If dsSerial.Tables(0).Rows(r).Item("Barcod") = txtBarcod.Text Then
+                    dsSerial.Tables(0).Rows.RemoveAt(r)
+                End If
+            Next
         Catch ex As Exception
 
         End Try
