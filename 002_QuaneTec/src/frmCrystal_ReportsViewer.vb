@@ -58,6 +58,8 @@ Public Class frmCrystal_ReportsViewer
 
 
             REP.PrintToPrinter(1, True, 0, 0)
+            REP.Close()
+            REP.Dispose()
 
 
         End Set
@@ -75,7 +77,7 @@ Public Class frmCrystal_ReportsViewer
             REP.PrintOptions.PrinterName = PrinterName
 
 
-            If (ReportName = "SelesZByDayAr" Or ReportName = "SelesZByDayAr") Then
+            If (ReportName = "SelesZByDayAr" Or ReportName = "SelesZByDayEn") Then
                 REP.SetParameterValue("FromDate", StartDate)
                 REP.SetParameterValue("ToDate", EndDate)
                 REP.SetParameterValue("StartTime", StartTime)
