@@ -17,12 +17,12 @@ Public Class SendFiles
             Dim UserID = "ABBA2"
             sourceFile = ("\\192.168.1.41\d\SharedBackup")
             TargetFile = "D:\MassPOS\backupacc\AccMASS201802-07-2018-15-21-4104-07-2018-14-0-28.Bak"
-            ' File.Exists returns False when the share is unreachable or access is denied, so
+            ' File.Exists returns False when the local backup file is missing or access is denied, so
             ' those cases reach "cannot copy" rather than the error handler.
-            If File.Exists(sourceFile) Then
+            If File.Exists(TargetFile) Then
                 ' With overwrite False, an existing target file makes Copy throw, and its message
                 ' is shown.
-                File.Copy(sourceFile, TargetFile, False)
+                File.Copy(TargetFile, Path.Combine(sourceFile, Path.GetFileName(TargetFile)), False)
                 MsgBox("File Uploaded Successfully")
 
                 MsgBox("File Copied")
