@@ -31,8 +31,8 @@ Module SharedFunction
     Private cryptKey As String = "CRYPT_KEY_PLACEHOLDER"
 
     ''' <summary>
-    ''' Reads only the first line of CS.txt and decrypts it. A missing or unreadable file falls
-    ''' through the Catch, so the property returns Nothing. An empty file or a line that does not
+    ''' Reads only the first line of CS.txt and decrypts it. A missing or unreadable file raises
+    ''' its exception to the caller. An empty file or a line that does not
     ''' decrypt gets "" from Decrypt.
     ''' </summary>
     Public ReadOnly Property ConnectionString As String
@@ -46,6 +46,7 @@ Module SharedFunction
                 Return Result
 
             Catch ex As Exception
+                Throw
             End Try
 
         End Get
@@ -104,7 +105,7 @@ Module SharedFunction
     Public Sub ChangeToolStripLanguage(ByVal ToolStrip As ToolStrip)
 
         Dim rm As Resources.ResourceManager
-        ' Callers must have one of these seven languages selected. Otherwise rm stays Nothing and
+        ' Callers must have one of these nine languages selected. Otherwise rm stays Nothing and
         ' the first matching item raises NullReferenceException.
         If InterfaceLanguage = InterfaceArabic Then
             rm = New Resources.ResourceManager("QuaneTec.ArResources", System.Reflection.Assembly.GetExecutingAssembly())
@@ -120,6 +121,10 @@ Module SharedFunction
             rm = New Resources.ResourceManager("QuaneTec.UkrainianResources", System.Reflection.Assembly.GetExecutingAssembly())
         ElseIf InterfaceLanguage = InterfaceTurkish Then
             rm = New Resources.ResourceManager("QuaneTec.TurkishResources", System.Reflection.Assembly.GetExecutingAssembly())
+        ElseIf InterfaceLanguage = Interfacechineas Then
+            rm = New Resources.ResourceManager("QuaneTec.chineasResources", System.Reflection.Assembly.GetExecutingAssembly())
+        ElseIf InterfaceLanguage = InterfaceSpanish Then
+            rm = New Resources.ResourceManager("QuaneTec.SpanishResources", System.Reflection.Assembly.GetExecutingAssembly())
         End If
 
         For i As Integer = 0 To ToolStrip.Items.Count - 1
@@ -629,7 +634,7 @@ Module SharedFunction
 
     ''' <summary>
     ''' Sets the header text of columns named "Col_key" or "col_key"; other columns keep their
-    ''' headers. Only seven languages are mapped, so the same precondition on InterfaceLanguage
+    ''' headers. Only nine languages are mapped, so the same precondition on InterfaceLanguage
     ''' applies as in ChangeToolStripLanguage.
     ''' </summary>
     Public Sub ChangeLanguageGrid(ByRef Gv As DataGridView)
@@ -654,6 +659,10 @@ Module SharedFunction
             rm = New Resources.ResourceManager("QuaneTec.UkrainianResources", System.Reflection.Assembly.GetExecutingAssembly())
         ElseIf InterfaceLanguage = InterfaceTurkish Then
             rm = New Resources.ResourceManager("QuaneTec.TurkishResources", System.Reflection.Assembly.GetExecutingAssembly())
+        ElseIf InterfaceLanguage = Interfacechineas Then
+            rm = New Resources.ResourceManager("QuaneTec.chineasResources", System.Reflection.Assembly.GetExecutingAssembly())
+        ElseIf InterfaceLanguage = InterfaceSpanish Then
+            rm = New Resources.ResourceManager("QuaneTec.SpanishResources", System.Reflection.Assembly.GetExecutingAssembly())
         End If
         For i As Integer = 0 To Gv.Columns.Count - 1
             Dim prefix As String = CType(Gv.Columns(i).Name.Split("_"), String())(0)
@@ -858,7 +867,7 @@ Module SharedFunction
 
 
                 ' True applies any color management data embedded in the image.
-                Dim imgResult As Image = Image.FromStream(memStream, True)
+                Dim imgResult As Image = Image.FromStream(New MemoryStream(bin, 0, bin.Length), True)
                 memStream.Close()
                 memStream.Dispose()
                 Return imgResult
