@@ -46,15 +46,19 @@ Public Class SumUpIntegrationMethods
 
     Public Shared Function GetSumUpCode() As String
         Dim Code As String = ""
-        Dim wc As WebClient = New WebClient()
+        Using wc As WebClient = New WebClient()
         Dim sConstumUpUniqueId As String = System.Configuration.ConfigurationManager.AppSettings("SumUpClientId")
         Dim sCallBackUrl As String = System.Configuration.ConfigurationManager.AppSettings("SumUpRedirectUris")
         Dim sweebbbCodeUrl As String = System.Configuration.ConfigurationManager.AppSettings("SumUpGetCodeUrl")
         Dim sUrl As String = $"https://api.sumup.com/authorize?response_type=code&client_id={sConstumUpUniqueId}&redirect_uri={sCallBackUrl}&scope=payments&state=2cFCsY36y95lFHk4"
-        Dim stream = wc.OpenRead(sUrl)
-        Dim frtStream = wc.OpenRead(sweebbbCodeUrl)
-        Dim data As StreamReader = New StreamReader(frtStream)
+        Using stream = wc.OpenRead(sUrl)
+        Using frtStream = wc.OpenRead(sweebbbCodeUrl)
+        Using data As StreamReader = New StreamReader(frtStream)
         Code = data.ReadLine
+        End Using
+        End Using
+        End Using
+        End Using
         Return Code
     End Function
     Public Shared Function GenerateToken(code As String) As SumUpDto
@@ -151,7 +155,7 @@ Public Class SumUpIntegrationMethods
         Dim paymentJSON = JsonConvert.SerializeObject(paymentComplete)
         Dim content = New StringContent(paymentJSON, Encoding.UTF8, "application/json")
         'Create a new HTTP Client 
-        Dim Client = New HttpClient()
+        Using Client = New HttpClient()
         Client.DefaultRequestHeaders.Authorization = New AuthenticationHeaderValue("Bearer", token)
         Dim responseMessage As HttpResponseMessage
         Try
@@ -166,6 +170,7 @@ Public Class SumUpIntegrationMethods
             Throw New Exception(ex.Message)
         Finally
         End Try
+        End Using
 
         Return response
 
