@@ -362,12 +362,14 @@ Public Class frmCustomerCars
             If InterfaceLanguage = InterfaceArabic Then
                 Dim frm_Msg_ As New frm_Msg(" الرجاء استخدام الأرقام للمسافة المقطوعة", False, 0)
                 frm_Msg_.ShowDialog()
+                frm_Msg_.Dispose()
             Else
                 Dim frm_Msg_ As New frm_Msg("Please Use Number Only For Car Odometer ", False, 0)
                 frm_Msg_.ShowDialog()
+                frm_Msg_.Dispose()
             End If
-            tbCarNumber.Focus()
-            tbCarNumber.SelectAll()
+            tbCarOdometer.Focus()
+            tbCarOdometer.SelectAll()
             Return True
         ElseIf CheckEmptyText(tbCarOdometer) Then
             Return True
@@ -408,13 +410,13 @@ Public Class frmCustomerCars
     End Sub
 
     ''' <summary>
-    ''' Enter checks whether the car number is already registered. Val reads only the leading
-    ''' number, so "12AB" is looked up as 12. On a match the box is emptied and refocused.
+    ''' Enter checks whether the car number is already registered. The trimmed text is looked up
+    ''' as entered. On a match the box is emptied and refocused.
     ''' </summary>
     Private Sub tbCarNumber_KeyDown(sender As Object, e As KeyEventArgs) Handles tbCarNumber.KeyDown
         If e.KeyCode = Keys.Enter Then
 
-            Dim dt As DataTable = CustomerCars.CustomerCars_ByCarNumber(Val(tbCarNumber.Text))
+            Dim dt As DataTable = CustomerCars.CustomerCars_ByCarNumber(tbCarNumber.Text.Trim)
             If dt.Rows.Count > 0 Then
                 Dim Result_Msg_ As New frm_Msg(SharedFunction.ChangeMessages("Carnumberentered"), False, 0)
                 Result_Msg_.ShowDialog()
@@ -624,7 +626,9 @@ Public Class frmCustomerCars
 
         Try
 
-            imgCarImage.Image = Image.FromFile(filePath)
+            Using img As Image = Image.FromFile(filePath)
+                imgCarImage.Image = New Bitmap(img)
+            End Using
             cbNothingImage.Checked = False
         Catch ex As Exception
             imgCarImage.Image = Nothing
