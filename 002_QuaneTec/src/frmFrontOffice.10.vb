@@ -142,13 +142,13 @@ Partial Public Class frmFrontOffice
             Exit Sub
         End If
 
-        ' The point counter is updated before payment and only for a customer other than 1 with a
-        ' card. Zeroing ParamCounterOfQty stops a second click from adding the same count again.
+        ' The point counter is marked here and updated once the payment completes, only for a
+        ' customer other than 1 with a card. Zeroing ParamCounterOfQty stops a second click from adding the same count again.
+        Dim bUpdatePointCounter As Boolean = False
         If nformationOFOrdersGV.Rows.Count > 0 Then
             If cmdCustumerName.SelectedValue <> 1 Then
                 If PCardNo <> "" Then
-                    POSBuissnes.Invoice.UpdatePointCounter(ParamCounterOfQty, PCardNo)
-                    ParamCounterOfQty = 0
+                    bUpdatePointCounter = True
                 End If
             End If
         End If
@@ -166,7 +166,7 @@ Partial Public Class frmFrontOffice
         If bSysIsAutoRepair Then
             If Not CheckIfSelectCarOfCustomer() Then
                 Exit Sub
-            ElseIf Val(tbTraveledDistance.Text < 0) Then
+            ElseIf Val(tbTraveledDistance.Text) < 0 Then
                 Exit Sub
             End If
         End If
@@ -377,6 +377,10 @@ Partial Public Class frmFrontOffice
             End If
 
             If bIsResult Then
+                If bUpdatePointCounter Then
+                    POSBuissnes.Invoice.UpdatePointCounter(ParamCounterOfQty, PCardNo)
+                    ParamCounterOfQty = 0
+                End If
                 ' These steps set iPaid_Value and the invoice fields used by the update, the card
                 ' charge and the save below, so they must come first.
                 AssigningWaterId()
@@ -392,6 +396,9 @@ Partial Public Class frmFrontOffice
                         PostInvoiceUpdateProcedures()
                         Exit Sub
                     End If
+                    ShowMessage("InvoiceNoSaved")
+                    bAllowCallingbtn_Total_Click = vbTrue
+                    Exit Sub
                 End If
 
                 If DtBluePaySetting IsNot Nothing Then
@@ -525,11 +532,12 @@ Partial Public Class frmFrontOffice
 
         Else
             If FlagCust = 1 And frmPayment2.IsExit = False Then
-                Dim frm As New frm_ReceiptVoucher
-                frm.nCustIDFromSales = nCustIDForReceiptVoucher
-                frm.bFromSalesOpen = True
-                frm.TreeRecVouch.Enabled = False
-                frm.ShowDialog()
+                Using frm As New frm_ReceiptVoucher
+                    frm.nCustIDFromSales = nCustIDForReceiptVoucher
+                    frm.bFromSalesOpen = True
+                    frm.TreeRecVouch.Enabled = False
+                    frm.ShowDialog()
+                End Using
                 FlagCust = 0
             End If
 
