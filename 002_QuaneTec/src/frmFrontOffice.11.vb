@@ -161,7 +161,7 @@ Partial Public Class frmFrontOffice
         End If
     End Sub
     Private Sub AssigningBypass(bypass As Boolean)
-        bypass = bypass
+        Me.bypass = bypass
     End Sub
     ''' <summary>
     ''' If reading DriverName fails, Delevry becomes 0. The date and time reads sit outside the Try,
@@ -201,8 +201,8 @@ Partial Public Class frmFrontOffice
             Try
                 If dsInformastionserial2.Tables(0).Rows.Count > 0 Then
                     For iLoopSerialNo = 0 To dsInformastionserial2.Tables(0).Rows.Count - 1
-                        ' Only serial rows marked Tran are moved. Serial errors are swallowed and
-                        ' do not undo the saved return, which is still reported as successful.
+                        ' Only serial rows marked Tran are moved. Serial errors do not undo the
+                        ' saved return, which is then reported as a failure.
                         If dsInformastionserial2.Tables(0).Rows(iLoopSerialNo)("Tran") = True Then
                             Serial.AddSerialMove(dsInformastionserial2.Tables(0).Rows(iLoopSerialNo)("SerialNumberID"), 0, 0, nNewInvoiceNumber, "0", dsInformastionserial2.Tables(0).Rows(iLoopSerialNo)("ProdactID"))
                         End If
@@ -212,6 +212,8 @@ Partial Public Class frmFrontOffice
                 ' An exception earlier in the block skips this clear.
                 dsInformastionserial2.Tables(0).Rows.Clear()
             Catch ex As Exception
+                UpdateLabelTheChange("ReturnProduct", "Failure")
+                Exit Sub
             End Try
             UpdateLabelTheChange("ReturnProduct", "Successfully")
             PrintReturnIncoice()
@@ -225,8 +227,7 @@ Partial Public Class frmFrontOffice
     End Sub
     ''' <summary>
     ''' Return against an existing invoice. With ReturnInvoiceByCasheir the return is booked to the
-    ''' original invoice's cashier, falling back to 1 if the lookup throws. If the lookup finds no
-    ''' row, CashierNo stays unset.
+    ''' original invoice's cashier, falling back to 1 if the lookup throws or finds no row.
     ''' </summary>
     Private Sub DealingWithReturnProduct2()
         Dim CashierNo As String
@@ -235,6 +236,8 @@ Partial Public Class frmFrontOffice
                 Dim Dt_UserOfInvoice As DataTable = Invoice.UserOfInvoice(InvoiceNo)
                 If Dt_UserOfInvoice.Rows.Count > 0 Then
                     CashierNo = Dt_UserOfInvoice.Rows(0).Item("Cashier_No").ToString
+                Else
+                    CashierNo = 1
                 End If
             Catch ex As Exception
                 CashierNo = 1
@@ -397,8 +400,8 @@ Partial Public Class frmFrontOffice
     ''' <summary>
     ''' Credit limit check, only for a customer other than 1 paying by type 7. Outstanding is total
     ''' paid value minus deposited cheques. With Cust_Max 1000, outstanding 700 and dTotalPrice 400,
-    ''' 1100 exceeds the limit and the sale is stopped. Any exception skips the check without a
-    ''' message.
+    ''' 1100 exceeds the limit and the sale is stopped. Any exception shows a message and
+    ''' re-enables the total button.
     ''' </summary>
     Private Sub DealingWithInvoiceCredit() 'CheckMaxCustomerCredit
         Try
@@ -410,10 +413,10 @@ Partial Public Class frmFrontOffice
                 dtCustInfo = Customer.GetCustomerInformations_ByID(cmdCustumerName.SelectedValue, CompID, LocalBranchNo).Tables(0)
                 'OutstandingAmount
                 dt_Credit = ReceiptVoucher.ReturnTotalPaymentAll(cmdCustumerName.SelectedValue)
-                OutstandingAmount = Val(OutstandingAmount) + Val(dt_Credit.Rows(0)("Paid_Value").ToString)
+                If dt_Credit.Rows.Count > 0 Then OutstandingAmount = Val(OutstandingAmount) + Val(dt_Credit.Rows(0)("Paid_Value").ToString)
 
                 dtCheque = ReceiptVoucher.ReturnTotalDeposite(cmdCustumerName.SelectedValue)
-                OutstandingAmount = Val(OutstandingAmount) - Val(dtCheque.Rows(0)("Value").ToString)
+                If dtCheque.Rows.Count > 0 Then OutstandingAmount = Val(OutstandingAmount) - Val(dtCheque.Rows(0)("Value").ToString)
 
                 If dtCustInfo.Rows.Count > 0 Then
                     If dtCustInfo.Rows(0).Item("Cust_Max") < dTotalPrice + OutstandingAmount Then
@@ -427,6 +430,8 @@ Partial Public Class frmFrontOffice
                 End If
             End If
         Catch ex As Exception
+            ShowMessage("DataBaseisNOTconnectedMakesureofNetwork")
+            bAllowCallingbtn_Total_Click = True
         End Try
     End Sub
     ''' <summary>
