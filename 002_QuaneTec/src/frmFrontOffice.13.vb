@@ -71,9 +71,9 @@ Loop1:
                                     ProductPrice = dtsAllTable.Tables(0).Rows(i)("SalePrice") * ((dtsAllTable.Tables(0).Rows(i)("Tax") + 1))
                                     dtsAllTable.Tables(0).Rows(i)("TotalPrice") = dtsAllTable.Tables(0).Rows(i)("Quantity") * (ProductPrice - DiscounValue + ServiceValue)
                                     dtsAllTable.Tables(0).Rows(i)("UnitPriceWithTDS") = ProductPrice - DiscounValue + ServiceValue
-                                    ' The stored tax is reduced by the same fraction as the price,
-                                    ' for example 15 - 15 * 0.1 = 13.5.
-                                    dtsAllTable.Tables(0).Rows(i)("TaxV") = CDbl(dtsAllTable.Tables(0).Rows(i)("TaxV")) - (CDbl(dtsAllTable.Tables(0).Rows(i)("TaxV")) * DiscounPerc)
+                                    ' The tax is taken again from the sale price, less the discount
+                                    ' plus the service, for example 2 * 75 * 0.1 * (1 - 0.1) = 13.5.
+                                    dtsAllTable.Tables(0).Rows(i)("TaxV") = CDbl(dtsAllTable.Tables(0).Rows(i)("Quantity")) * CDbl(dtsAllTable.Tables(0).Rows(i)("SalePrice")) * CDbl(dtsAllTable.Tables(0).Rows(i)("Tax")) * (1 - CDbl(DiscounPerc) + IIf(nR_ID <> -1, CDbl(dtsAllTable.Tables(0).Rows(i)("Services")), 0))
                                 End If
 
                                 ' When nR_ID is -1, no service charge applies and ServicesV is
@@ -147,13 +147,14 @@ Loop1:
                                             End If
 
                                             TaxPerc = dtsAllTable.Tables(0).Rows(II)("Tax")
-                                            ' ProductPrice here is not reread from row II. It
-                                            ' still holds the value set while row i was processed,
-                                            ' and row i shares row II's barcode.
+                                            ' With tax-inclusive pricing, ProductPrice is not reread
+                                            ' from row II. It still holds the value set while row i
+                                            ' was processed, and row i shares row II's barcode.
                                             If CompanyIncludeTax Then
                                                 dtsAllTable.Tables(0).Rows(II)("TotalPrice") = dtsAllTable.Tables(0).Rows(II)("Quantity") * (ProductPrice + TaxValue - DiscounValue + ServiceValue)
                                                 dtsAllTable.Tables(0).Rows(II)("UnitPriceWithTDS") = ProductPrice + TaxValue - DiscounValue + ServiceValue
                                             Else
+                                                ProductPrice = dtsAllTable.Tables(0).Rows(II)("SalePrice") * ((dtsAllTable.Tables(0).Rows(II)("Tax") + 1))
                                                 dtsAllTable.Tables(0).Rows(II)("TotalPrice") = dtsAllTable.Tables(0).Rows(II)("Quantity") * (ProductPrice - DiscounValue + ServiceValue)
                                                 dtsAllTable.Tables(0).Rows(II)("UnitPriceWithTDS") = ProductPrice - DiscounValue + ServiceValue
                                             End If
@@ -184,6 +185,7 @@ Loop1:
                         Catch ex As Exception
                             Dim mg As New frm_Msg(SharedFunction.ChangeMessages("YouAlreadyMadDiscountforthisitembefore"), False, 0)
                             mg.ShowDialog()
+                            GoTo SkipLineDiscount
                         End Try
                     Else
                         ' Even a zero discount marks the line with "*D_", so later order-wide
@@ -230,6 +232,7 @@ Loop1:
 
                 End If
             End If
+SkipLineDiscount:
             Frm_Discount.Dispose()
         End Using
 
