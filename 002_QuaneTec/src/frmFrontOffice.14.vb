@@ -251,6 +251,7 @@ Partial Public Class frmFrontOffice
                             ' not for the typed text.
                             Dim OfferPriceeeeeeeeeeee As New DataTable
                             Try
+                                dtInformation = POSBuissnes.Rest.dtGetItemByBarcodeForReader(nformationOFOrdersGV.CurrentRow.Cells("P_IDGV").Value, False, CompID, LocalBranchNo)
                                 OfferPriceeeeeeeeeeee = POSBuissnes.Offer.SelectOfferForItemNew(nformationOFOrdersGV.CurrentRow.Cells("P_IDGV").Value, CompID, LocalBranchNo)
                             Catch ex As Exception
 
@@ -308,13 +309,12 @@ Partial Public Class frmFrontOffice
 
                                         If dtsAllTable.Tables(0).Rows(i).Item("OfferQty") = 0 And dtsAllTable.Tables(0).Rows(i).Item("OfferPrice") = 0 Then
                                             Continue For
-                                        Else
-                                            dtsAllTable.Tables(0).Rows(i).Item("Quantity") = Val(dtsAllTable.Tables(0).Rows(i).Item("Quantity")) - 1
                                         End If
 
 
                                         If dtsAllTable.Tables(0).Rows(i).Item("ItemName") = sItemName AndAlso dtsAllTable.Tables(0).Rows(i).Item("Barcode") = dtInformation(0).Item("P_Barcode") AndAlso dtsAllTable.Tables(0).Rows(i).Item("Price_Type") = TypePrice AndAlso dtsAllTable.Tables(0).Rows(i).Item("SalePrice") = ProductPrice Then
 
+                                            dtsAllTable.Tables(0).Rows(i).Item("Quantity") = Val(dtsAllTable.Tables(0).Rows(i).Item("Quantity")) - 1
                                             dtsAllTable.Tables(0).Rows(i).Item("Quantity") = dtsAllTable.Tables(0).Rows(i).Item("Quantity") + QtyOfBarcode
                                             If OfferPriceeeeeeeeeeee.Rows(0).Item("OfferQty").ToString <= dtsAllTable.Tables(0).Rows(i).Item("Quantity") Then
                                                 ' This is the multi-buy split. Whole offer bundles
@@ -826,9 +826,9 @@ LL:
                 dRow.Item("G_ID") = dtInformation(0).Item("P_SubCat_No")
                 dRow.Item("Price_Type") = TypePrice
                 If Me.nformationOFOrdersGV.Rows.Count > 0 Then
-                    ' IndexRow continues from the table row at the grid's last index; an empty
+                    ' IndexRow continues from the highest IndexRow in the table; an empty
                     ' grid starts at 1.
-                    dRow.Item("IndexRow") = dtsAllTable.Tables(0).Rows(Me.nformationOFOrdersGV.Rows.Count - 1).Item("IndexRow") + 1
+                    dRow.Item("IndexRow") = dtsAllTable.Tables(0).Compute("MAX(IndexRow)", "") + 1
                 Else
                     dRow.Item("IndexRow") = 1
                 End If
@@ -1136,6 +1136,7 @@ LL:
                     End If
                 End If
                 frmErrors.ShowDialog()
+                frmErrors.Dispose()
 
             End If
 
