@@ -20,7 +20,8 @@ Partial Public Class frmFrontOffice
             If st.Rows.Count < 100 Then
                 For i = 0 To st.Rows.Count - 1
                     If Not Hold_Table.Update_StatusByHoldNo(st.Rows(i)("Table_No")) Then
-
+                        ShowMessage("DataBaseisNOTconnectedMakesureofNetwork")
+                        Exit Sub
                     End If
                 Next
             End If
