@@ -323,11 +323,11 @@ Partial Public Class frmFrontOffice
                                     End Try
 
                                     drAllItemsHoldForPanding("isFamilyCombo") = dtSlaveHoldtable(i)("isFamilyCombo")
-                                    ' IndexRow is taken from the table row at the grid's last
-                                    ' index, so this relies on grid rows matching table rows one
-                                    ' to one.
+                                    ' IndexRow is taken from the top table row, where the latest
+                                    ' row was inserted, so this relies on grid rows matching table
+                                    ' rows one to one.
                                     If nformationOFOrdersGV.Rows.Count > 0 Then
-                                        drAllItemsHoldForPanding("IndexRow") = dtsAllTable.Tables(0).Rows(nformationOFOrdersGV.Rows.Count - 1).Item("IndexRow") + 1
+                                        drAllItemsHoldForPanding("IndexRow") = dtsAllTable.Tables(0).Rows(0).Item("IndexRow") + 1
                                     Else
                                         drAllItemsHoldForPanding("IndexRow") = 1
                                     End If
@@ -399,7 +399,7 @@ Partial Public Class frmFrontOffice
                                     ' Rows without an offer quantity go here. Rows with an offer
                                     ' quantity go to the Else part of this If.
                                     If dtsAllTable.Tables(0).Rows(nRow)("OfferQty") = 0 Then
-                                        Dim OfferTimes As Double = Fix(Val(dtsAllTable.Tables(0).Rows(nRow)("Quantity")) / Val(dtsAllTable.Tables(0).Rows(nRow)("OfferQty")))
+                                        Dim OfferTimes As Double = If(Val(dtsAllTable.Tables(0).Rows(nRow)("OfferQty")) = 0, 0, Fix(Val(dtsAllTable.Tables(0).Rows(nRow)("Quantity")) / Val(dtsAllTable.Tables(0).Rows(nRow)("OfferQty"))))
                                         Dim RestQty As Double = Val(dtsAllTable.Tables(0).Rows(nRow)("Quantity")) - OfferTimes * Val(dtsAllTable.Tables(0).Rows(nRow)("OfferQty"))
                                         ' Services are zeroed before the prices are rebuilt, so
                                         ' the (Services + 1) factors below equal 1 and no service
@@ -457,10 +457,10 @@ Partial Public Class frmFrontOffice
                                             QtyInOffer = CInt(dtsAllTable.Tables(0).Rows(nRow)("Quantity"))
                                         End If
                                         ' With S = OfferUnitPrice × QtyInOffer + NormalUnitPrice ×
-                                        ' QtyOutOffer, this reduces to S × (1 + Tax − DiscounPerc
+                                        ' QtyOutOffer, this reduces to S × (1 + Tax − Discount
                                         ' + Services). Example: S = 100, tax 0.15, discount 0.1
                                         ' and services 0 give 105.
-                                        dtsAllTable.Tables(0).Rows(nRow)("TotalPrice") = (OfferUnitPrice * QtyInOffer + NormalUnitPrice * QtyOutOffer) + ((OfferUnitPrice * QtyInOffer + NormalUnitPrice * QtyOutOffer) * (dtsAllTable.Tables(0).Rows(nRow)("Tax") + 1) - (OfferUnitPrice * QtyInOffer + NormalUnitPrice * QtyOutOffer)) - ((OfferUnitPrice * QtyInOffer + NormalUnitPrice * QtyOutOffer) * (DiscounPerc + 1) - (OfferUnitPrice * QtyInOffer + NormalUnitPrice * QtyOutOffer)) + (OfferUnitPrice * QtyInOffer + NormalUnitPrice * QtyOutOffer) * (dtsAllTable.Tables(0).Rows(nRow)("Services") + 1) - (OfferUnitPrice * QtyInOffer + NormalUnitPrice * QtyOutOffer)
+                                        dtsAllTable.Tables(0).Rows(nRow)("TotalPrice") = (OfferUnitPrice * QtyInOffer + NormalUnitPrice * QtyOutOffer) + ((OfferUnitPrice * QtyInOffer + NormalUnitPrice * QtyOutOffer) * (dtsAllTable.Tables(0).Rows(nRow)("Tax") + 1) - (OfferUnitPrice * QtyInOffer + NormalUnitPrice * QtyOutOffer)) - ((OfferUnitPrice * QtyInOffer + NormalUnitPrice * QtyOutOffer) * (Val(dtsAllTable.Tables(0).Rows(nRow)("Discount")) + 1) - (OfferUnitPrice * QtyInOffer + NormalUnitPrice * QtyOutOffer)) + (OfferUnitPrice * QtyInOffer + NormalUnitPrice * QtyOutOffer) * (dtsAllTable.Tables(0).Rows(nRow)("Services") + 1) - (OfferUnitPrice * QtyInOffer + NormalUnitPrice * QtyOutOffer)
                                         ' The shown unit price is the list price with service and
                                         ' tax. It ignores the offer.
                                         dtsAllTable.Tables(0).Rows(nRow)("UnitPriceWithTDS") = Val(dtsAllTable.Tables(0).Rows(nRow)("SalePrice")) * (Val(dtsAllTable.Tables(0).Rows(nRow)("Services")) + 1) * (Val(dtsAllTable.Tables(0).Rows(nRow)("Tax")) + 1)
@@ -473,7 +473,7 @@ Partial Public Class frmFrontOffice
                                     ' Whole offer packs are charged at OfferPrice as stored, and
                                     ' only the remainder gets service and tax. Example: quantity
                                     ' 7, offer size 3 gives OfferTimes 2 and RestQty 1.
-                                    Dim OfferTimes As Double = Fix(Val(dtsAllTable.Tables(0).Rows(nRow)("Quantity")) / Val(dtsAllTable.Tables(0).Rows(nRow)("OfferQty")))
+                                    Dim OfferTimes As Double = If(Val(dtsAllTable.Tables(0).Rows(nRow)("OfferQty")) = 0, 0, Fix(Val(dtsAllTable.Tables(0).Rows(nRow)("Quantity")) / Val(dtsAllTable.Tables(0).Rows(nRow)("OfferQty"))))
                                     Dim RestQty As Double = Val(dtsAllTable.Tables(0).Rows(nRow)("Quantity")) - OfferTimes * Val(dtsAllTable.Tables(0).Rows(nRow)("OfferQty"))
                                     ' With services on, the service rate is reloaded from the
                                     ' product record, one lookup per row. Row 0 of that result is
