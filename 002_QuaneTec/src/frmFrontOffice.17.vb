@@ -44,8 +44,8 @@ Partial Public Class frmFrontOffice
                             dtsAllTable.Tables(0).Rows(i).Item("TotalPrice") = Val(dtsAllTable.Tables(0).Rows(i).Item("SalePrice")) * Val(dtsAllTable.Tables(0).Rows(i).Item("Quantity"))
                         End If
                         ' With service charges off, the tax value ignores services: SalePrice 10,
-                        ' Quantity 2 and Tax 0.08 give 1.6.
-                        dtsAllTable.Tables(0).Rows(i).Item("TaxV") = Val(dtsAllTable.Tables(0).Rows(i).Item("SalePrice")) * Val(dtsAllTable.Tables(0).Rows(i).Item("Quantity")) * Val(dtsAllTable.Tables(0).Rows(i).Item("Tax"))
+                        ' Quantity 2 and Tax 0.08 give 1.6, or 0 for a tax-exempt customer.
+                        dtsAllTable.Tables(0).Rows(i).Item("TaxV") = If(ifCustumerIsTaxFree, 0, Val(dtsAllTable.Tables(0).Rows(i).Item("SalePrice")) * Val(dtsAllTable.Tables(0).Rows(i).Item("Quantity")) * Val(dtsAllTable.Tables(0).Rows(i).Item("Tax")))
                     Next
                 Else
 
@@ -83,8 +83,8 @@ Partial Public Class frmFrontOffice
                             dtsAllTable.Tables(0).Rows(i).Item("TotalPrice") = Val(dtsAllTable.Tables(0).Rows(i).Item("SalePrice")) * (Val(dtsAllTable.Tables(0).Rows(i).Item("Services")) + 1) * Val(dtsAllTable.Tables(0).Rows(i).Item("Quantity"))
                         End If
                         ' Tax value is taken on the price after service, for example 10 × 1.1 × 2
-                        ' × 0.08 = 1.76.
-                        dtsAllTable.Tables(0).Rows(i).Item("TaxV") = Val(dtsAllTable.Tables(0).Rows(i).Item("SalePrice")) * (Val(dtsAllTable.Tables(0).Rows(i).Item("Services")) + 1) * Val(dtsAllTable.Tables(0).Rows(i).Item("Quantity")) * Val(dtsAllTable.Tables(0).Rows(i).Item("Tax"))
+                        ' × 0.08 = 1.76, and is 0 for a tax-exempt customer.
+                        dtsAllTable.Tables(0).Rows(i).Item("TaxV") = If(ifCustumerIsTaxFree, 0, Val(dtsAllTable.Tables(0).Rows(i).Item("SalePrice")) * (Val(dtsAllTable.Tables(0).Rows(i).Item("Services")) + 1) * Val(dtsAllTable.Tables(0).Rows(i).Item("Quantity")) * Val(dtsAllTable.Tables(0).Rows(i).Item("Tax")))
                     Next
                 End If
 
