@@ -151,7 +151,7 @@ Partial Public Class frmFrontOffice
                                 If PasswordDeleteItems = "" Then
                                     ' The removal log is written only while a hold record is open
                                     ' (nR_ID <> -1), with 0 as the old and new quantity.
-                                    If e.ColumnIndex = 0 And e.RowIndex <> -1 And nR_ID <> -1 Then
+                                    If e.ColumnIndex = 0 And e.RowIndex <> -1 And nR_ID <> -1 And dtsAllTable.Tables(0).Rows(e.RowIndex).Item("ItemName").ToString.StartsWith("*C") Then
                                         POSBuissnes.DeleteHoldItem.AddDeleteItemHold(HoldNumber, POSBuissnes.User.GetUserInformations_ByID(My.Settings.UserId, LocalBranchNo, CompID).Tables(0).Rows(0).Item(1).ToString, nformationOFOrdersGV.Rows(e.RowIndex).Cells("Barcodee").Value, nformationOFOrdersGV.Rows(e.RowIndex).Cells("Col_Column1").Value, Date.Now, 0, 0)
                                     End If
                                     If dtsAllTable.Tables(0).Rows(e.RowIndex).Item("ItemName").ToString.StartsWith("*C") = False Then
@@ -162,6 +162,15 @@ Partial Public Class frmFrontOffice
                                         If InterfaceLanguage = InterfaceEnglish Then
                                             Dim Mresult As DialogResult = MessageBox.Show("Are you sure to went to delete the " & dtsAllTable.Tables(0).Rows(e.RowIndex).Item("ItemName") & " ? ", " Massage ", MessageBoxButtons.OKCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
                                             If Mresult = DialogResult.OK Then 'Questionable
+                                                If e.ColumnIndex = 0 And e.RowIndex <> -1 And nR_ID <> -1 Then
+                                                    POSBuissnes.DeleteHoldItem.AddDeleteItemHold(HoldNumber, POSBuissnes.User.GetUserInformations_ByID(My.Settings.UserId, LocalBranchNo, CompID).Tables(0).Rows(0).Item(1).ToString, nformationOFOrdersGV.Rows(e.RowIndex).Cells("Barcodee").Value, nformationOFOrdersGV.Rows(e.RowIndex).Cells("Col_Column1").Value, Date.Now, 0, 0)
+                                                End If
+                                                'deleting from ditailitemserial
+                                                For i As Integer = dsInformastionserial2.Tables(0).Rows.Count - 1 To 0 Step -1
+                                                    If nformationOFOrdersGV.Rows(SelectedRowIndex).Cells("P_IDGV").Value = dsInformastionserial2.Tables(0).Rows(i).Item("ProdactID") Then
+                                                        dsInformastionserial2.Tables(0).Rows.RemoveAt(i)
+                                                    End If
+                                                Next
                                                 Dim ProdDT As DataTable
                                                 ProdDT = POSBuissnes.Product.GetProductInformations_ByID(nformationOFOrdersGV.Rows(e.RowIndex).Cells("Barcodee").Value, CompID, LocalBranchNo).Tables(0)
                                                 ' Point items give their quantity back to
@@ -280,7 +289,7 @@ Partial Public Class frmFrontOffice
                                         End Try
                                         If pwd = PasswordDeleteItems Then
 
-                                            If e.ColumnIndex = 0 And e.RowIndex <> -1 And nR_ID <> -1 Then
+                                            If e.ColumnIndex = 0 And e.RowIndex <> -1 And nR_ID <> -1 And dtsAllTable.Tables(0).Rows(e.RowIndex).Item("ItemName").ToString.StartsWith("*C") Then
                                                 'هنا من المفروض نستخدم اسماء الاعمده 
                                                 POSBuissnes.DeleteHoldItem.AddDeleteItemHold(HoldNumber, POSBuissnes.User.GetUserInformations_ByID(My.Settings.UserId, LocalBranchNo, CompID).Tables(0).Rows(0).Item(1).ToString, nformationOFOrdersGV.Rows(e.RowIndex).Cells("Barcodee").Value, nformationOFOrdersGV.Rows(e.RowIndex).Cells("Col_Column1").Value, Date.Now, 0, 0)
                                             End If
@@ -288,6 +297,9 @@ Partial Public Class frmFrontOffice
                                                 If InterfaceLanguage = InterfaceEnglish Then
                                                     Dim Mresult As DialogResult = MessageBox.Show("Are you sure to went to delete the " & dtsAllTable.Tables(0).Rows(e.RowIndex).Item("ItemName") & " ? ", " Massage ", MessageBoxButtons.OKCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
                                                     If Mresult = DialogResult.OK Then 'Questionable
+                                                        If e.ColumnIndex = 0 And e.RowIndex <> -1 And nR_ID <> -1 Then
+                                                            POSBuissnes.DeleteHoldItem.AddDeleteItemHold(HoldNumber, POSBuissnes.User.GetUserInformations_ByID(My.Settings.UserId, LocalBranchNo, CompID).Tables(0).Rows(0).Item(1).ToString, nformationOFOrdersGV.Rows(e.RowIndex).Cells("Barcodee").Value, nformationOFOrdersGV.Rows(e.RowIndex).Cells("Col_Column1").Value, Date.Now, 0, 0)
+                                                        End If
 
                                                         dtsAllTable.Tables(0).Rows(e.RowIndex).Delete()
                                                         If nformationOFOrdersGV.Rows.Count > 0 Then
@@ -542,7 +554,7 @@ Partial Public Class frmFrontOffice
                                                     prvOfferPrice = dtItemOffer.Rows(0).Item("OfferPrice")
                                                 Else
                                                     Pr_PreTaxPrice = dtsAllTable.Tables(0).Rows(e.RowIndex).Item("SalePrice")
-                                                    Re_OfferQty = dtsAllTable.Tables(0).Rows(e.RowIndex).Item("Quantity")
+                                                    Re_OfferQty = Q_Value
                                                 End If
                                             End If
                                         Else
@@ -579,6 +591,10 @@ Partial Public Class frmFrontOffice
 
                                         TaxPerc = dtsAllTable.Tables(0).Rows(e.RowIndex).Item("Tax")
                                         dtsAllTable.Tables(0).Rows(e.RowIndex).Item("Quantity") = Q_Value
+                                        If Pr_PreTaxPrice = 0 And Pr_ExtraPrice = 0 Then
+                                            Pr_PreTaxPrice = ProductPrice
+                                            Re_OfferQty = Q_Value
+                                        End If
                                         ' With IsReplacePrice the line carries a tax value of 0.
                                         If IsReplacePrice = True Then
                                             dtsAllTable.Tables(0).Rows(e.RowIndex).Item("TotalPrice") = (Pr_PreTaxPrice * Re_OfferQty) + (Pr_ExtraPrice * Re_Offerexpect) - DiscounValue + ServiceValue
@@ -1083,20 +1099,21 @@ Partial Public Class frmFrontOffice
                                 DiscounPerc = dtsAllTable.Tables(0).Rows(e.RowIndex).Item("Discount")
 
 
-                                dtsAllTable.Tables(0).Rows(e.RowIndex).Item("DiscountV") = Q_Value * DiscounValue
+                                dtsAllTable.Tables(0).Rows(e.RowIndex).Item("DiscountV") = ProductQuantity * DiscounValue
                                 dtsAllTable.Tables(0).Rows(e.RowIndex).Item("TaxV") = (TaxValTElseby * ProductQuantity)
                                 If nR_ID <> -1 Then
-                                    dtsAllTable.Tables(0).Rows(e.RowIndex).Item("ServicesV") = Q_Value * ServiceValue
+                                    dtsAllTable.Tables(0).Rows(e.RowIndex).Item("ServicesV") = ProductQuantity * ServiceValue
                                 Else
                                     dtsAllTable.Tables(0).Rows(e.RowIndex).Item("ServicesV") = 0
                                 End If
 
 
-                                dMaxDiscountForSelectedItem = (ProductPrice) * Q_Value
+                                dMaxDiscountForSelectedItem = Q_Value * ProductQuantity
 
                             End If
                             frm1.Dispose()
                         End Using
+                        frm3.Dispose()
                     End If 'End Check for If Price type=5
                 End If 'End if  If EditSalePrice Then
             End If
