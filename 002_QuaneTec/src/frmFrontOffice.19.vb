@@ -24,7 +24,7 @@ Partial Public Class frmFrontOffice
 
     ''' <summary>
     ''' Handles the settings button. It opens frm_Settings with the cashier's permissions and then
-    ''' runs the option picked there. Any exception ends the handler at the outer Catch without a
+    ''' runs the option picked there. Any exception ends the handler at the outer Catch with a
     ''' message.
     ''' </summary>
     Private Sub btnSettings_Click(sender As System.Object, e As System.EventArgs) Handles btn_Settings.Click
@@ -38,7 +38,7 @@ Partial Public Class frmFrontOffice
             End If
             ' Returns are offered only when both the first cashier row flag and the global
             ' AllowReturnProductOperation are true. dtCashier must hold at least one row.
-            Dim frmSettings As frm_Settings = New frm_Settings(CBool(dtCashier.Rows(0).Item("AllowReturnProductOperation")) And AllowReturnProductOperation, dtCashier.Rows(0).Item("AllowManufacturingQty"), dtCashier.Rows(0).Item("PrintGiftVoucher"), ShowOrderSecreen, sCustomerCarNumber, cmdCustumerName.SelectedValue)
+            Using frmSettings As frm_Settings = New frm_Settings(CBool(dtCashier.Rows(0).Item("AllowReturnProductOperation")) And AllowReturnProductOperation, dtCashier.Rows(0).Item("AllowManufacturingQty"), dtCashier.Rows(0).Item("PrintGiftVoucher"), ShowOrderSecreen, sCustomerCarNumber, cmdCustumerName.SelectedValue)
             If frmSettings.ShowDialog = Windows.Forms.DialogResult.OK Then
                 ' RetVal picks the action. Values not listed here do nothing, and the handler goes
                 ' straight to refocusing the barcode box.
@@ -280,7 +280,7 @@ Partial Public Class frmFrontOffice
                             If xValue <> "" Then
                                 ' Answering No stops here, before anything is saved or reset. Yes
                                 ' goes on with the shortage.
-                                If MessageBox.Show("Thereisquantitynotenoughtocompleteproductionsdoyouwanttocontinue", "", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign) = Windows.Forms.DialogResult.No Then
+                                If MessageBox.Show(SharedFunction.ChangeMessages("Thereisquantitynotenoughtocompleteproductionsdoyouwanttocontinue"), "", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign) = Windows.Forms.DialogResult.No Then
                                     Exit Sub
                                 End If
                             End If
@@ -359,10 +359,10 @@ Partial Public Class frmFrontOffice
                                     ' blocks closing the cash.
                                     Try
                                         If OpenCashType = 1 Then
-                                            OpenCashDrawer.OpenCashDrawerFunction(CashPriterName)
+                                            Dim drawerOpened As Boolean = OpenCashDrawer.OpenCashDrawerFunction(CashPriterName)
                                             ' The drawer action is logged only when this call
                                             ' returns True.
-                                            If OpenCashDrawer.OpenCashDrawerFunction(CashPriterName) Then Invoice.CashDrawe_Action(User_ID)
+                                            If drawerOpened Then Invoice.CashDrawe_Action(User_ID)
                                         ElseIf OpenCashType = 0 Then
                                             Try
                                                 CheckOpenDrawer()
@@ -416,10 +416,9 @@ Partial Public Class frmFrontOffice
                                             Dim FUserId As Integer = My.Settings.UserId
                                             Dim FposID As Integer = CSModule.GetPos
                                             Try
-                                                ' This runs before CloseCashType is checked, so the
-                                                ' Z print is tried whatever the save returned. Any
-                                                ' print error is ignored.
-                                                printZcash(variables.userFdate, variables.userTdate, variables.userFtime, variables.userTtime, FUserId, FposID)
+                                                ' The Z print is tried only when the save returned
+                                                ' 1. Any print error is ignored.
+                                                If CloseCashType = 1 Then printZcash(variables.userFdate, variables.userTdate, variables.userFtime, variables.userTtime, FUserId, FposID)
                                             Catch ex As Exception
                                             End Try
                                             If CloseCashType = 1 Then
@@ -434,14 +433,17 @@ Partial Public Class frmFrontOffice
                                                     ' as text. Before startPeriodH:59 (for example
                                                     ' "06:59") the report covers yesterday to today.
                                                     ' Otherwise, when StartTime is not "00:00", it
-                                                    ' covers today to tomorrow, and if neither applies
-                                                    ' d1 and d2 keep Date's default value.
+                                                    ' covers today to tomorrow, and otherwise it covers
+                                                    ' today only.
                                                     If Date.Now.ToString("HH:mm:ss") >= "00:00:00" And Date.Now.ToString("HH:mm:ss") < startPeriodH & ":59" Then
                                                         d1 = DateAdd(DateInterval.Day, -1, Date.Now)
                                                         d2 = Date.Now.ToString("yyyy/MM/dd")
                                                     ElseIf StartTime <> "00:00" Then
                                                         d1 = Date.Now.ToString("yyyy/MM/dd")
                                                         d2 = DateAdd(DateInterval.Day, 1, Date.Now)
+                                                    Else
+                                                        d1 = Date.Now.ToString("yyyy/MM/dd")
+                                                        d2 = Date.Now.ToString("yyyy/MM/dd")
                                                     End If
                                                     Try
                                                         If SalePriceType = 1 Then
@@ -507,6 +509,8 @@ Partial Public Class frmFrontOffice
                                 End If
 
                             Catch ex As Exception
+                                Dim frmErr As New frm_Msg(SharedFunction.ChangeMessages("Failprocessofclosingpoint"), False, 0)
+                                frmErr.ShowDialog()
                             End Try
                         End Using
                     Case 5
@@ -542,12 +546,15 @@ Partial Public Class frmFrontOffice
                 End Select
 
             End If
+            End Using
 
             ' Focus goes back to the barcode box after every option that does not exit early.
             tbBarCode.Focus()
 
 
         Catch ex As Exception
+            Dim frmErr As New frm_Msg(ex.Message, False, 0)
+            frmErr.ShowDialog()
         End Try
     End Sub
 
