@@ -134,9 +134,9 @@ Partial Public Class frmFrontOffice
                                 End Try
                                 drow("isFamilyCombo") = dthold(i)("isFamilyCombo")
                                 If nformationOFOrdersGV.Rows.Count > 0 Then
-                                    ' Row index continues from the grid's last row; the first row
-                                    ' of an empty grid gets 1.
-                                    drow("IndexRow") = dtsAllTable.Tables(0).Rows(nformationOFOrdersGV.Rows.Count - 1)("IndexRow") + 1
+                                    ' Row index continues from the most recently inserted row; the
+                                    ' first row of an empty grid gets 1.
+                                    drow("IndexRow") = dtsAllTable.Tables(0).Rows(0)("IndexRow") + 1
                                 Else
                                     drow("IndexRow") = 1
                                 End If
@@ -175,7 +175,7 @@ Partial Public Class frmFrontOffice
                                 Dim RestQty As Double
                                 ' Splits the quantity into whole offer bundles and leftovers.
                                 ' Example: quantity 7, OfferQty 3 gives Qty 2 and RestQty 1.
-                                Qty = Fix(Val(dtsAllTable.Tables(0).Rows(i)("Quantity")) / Val(dtsAllTable.Tables(0).Rows(i)("OfferQty")))
+                                Qty = If(Val(dtsAllTable.Tables(0).Rows(i)("OfferQty")) = 0, 0, Fix(Val(dtsAllTable.Tables(0).Rows(i)("Quantity")) / Val(dtsAllTable.Tables(0).Rows(i)("OfferQty"))))
                                 RestQty = Val(dtsAllTable.Tables(0).Rows(i)("Quantity")) - ((Qty) * Val(dtsAllTable.Tables(0).Rows(i)("OfferQty")))
                                 ' Service is zeroed before the prices are rebuilt, so the
                                 ' (services + 1) factors below reduce to 1.
@@ -199,7 +199,7 @@ Partial Public Class frmFrontOffice
                             For i As Integer = 0 To dtsAllTable.Tables(0).Rows.Count - 1
                                 Dim Qty As Double
                                 Dim RestQty As Double
-                                Qty = Fix(Val(dtsAllTable.Tables(0).Rows(i)("Quantity")) / Val(dtsAllTable.Tables(0).Rows(i)("OfferQty")))
+                                Qty = If(Val(dtsAllTable.Tables(0).Rows(i)("OfferQty")) = 0, 0, Fix(Val(dtsAllTable.Tables(0).Rows(i)("Quantity")) / Val(dtsAllTable.Tables(0).Rows(i)("OfferQty"))))
                                 RestQty = Val(dtsAllTable.Tables(0).Rows(i)("Quantity")) - ((Qty) * Val(dtsAllTable.Tables(0).Rows(i)("OfferQty")))
                                 ' The service rate is read again from the product record by
                                 ' barcode, replacing the rate saved in the hold.
@@ -421,6 +421,7 @@ Partial Public Class frmFrontOffice
 
                     cmdCustumerName.DisplayMember = "Cust_Name"
                     cmdCustumerName.ValueMember = "Cust_ID"
+                    RemoveHandler cmdCustumerName.SelectedIndexChanged, AddressOf cmdCustumerName_SelectedValueChanged
                     AddHandler cmdCustumerName.SelectedIndexChanged, AddressOf cmdCustumerName_SelectedValueChanged
                     Txt_PhoneNo.Visible = False
                     txt_Addresess.Visible = False
