@@ -115,7 +115,7 @@ Partial Public Class frmFrontOffice
 
                         If ifCustumerIsTaxFree = False Then
                             If CompanyIncludeTax Then
-                                TotalTax += Val(Val(dtsAllTable.Tables(0).Rows(i).Item("SalePrice") * dtsAllTable.Tables(0).Rows(i).Item("Quantity")) * Val(dtsAllTable.Tables(0).Rows(i).Item("Tax")))
+                                TotalTax += (prvPrice * OfferPriceQty + RemainPrice * prvQty) * Val(dtsAllTable.Tables(0).Rows(i).Item("Tax"))
                             Else
                                 ' amount × (Tax + 1) − amount is the tax on the amount. For
                                 ' example, 22.18 × 1.1 − 22.18 ≈ 2.22.
@@ -400,6 +400,8 @@ Partial Public Class frmFrontOffice
             mnsCash.Enabled = False
             dTotalDiscountOnAllItem = 0
             lblTAXTOTAL.Text = 0.0
+            lbl_ETB.Text = countETB
+            lbl_totalETB.Text = TotalPriceETB.ToString(FormatDecimals)
             ComboNameForFlaver = ""
 
         End If
