@@ -27,6 +27,13 @@ Partial Public Class frmFrontOffice
             Return value.ToString()
         End If
     End Function
+    ''' <summary>
+    ''' Turns an HHmmss number into seconds since midnight.
+    ''' </summary>
+    Private Function HhmmssToSeconds(ByVal value As Double) As Long
+        Dim v As Long = CLng(Int(value))
+        Return (v \ 10000) * 3600 + ((v \ 100) Mod 100) * 60 + (v Mod 100)
+    End Function
     Private Sub FillTypePrice()
         Dim DtPriceCombo As New DataTable
         DtPriceCombo = Rest.GetPriceType(False)
@@ -275,9 +282,8 @@ Partial Public Class frmFrontOffice
             ReceiveSerialData = SV
             Exit Function
         End Try
-        ' Each file overwrites SV, so only the last file GetFiles returns decides the result. If
-        ' that file is older than the window, the result is empty even when an earlier file
-        ' matched.
+        ' The last recent file in GetFiles order decides the result. Older files leave an
+        ' earlier match in place.
         For Each S In myfiles
             Str3 = S
             ' GetFiles returns paths that start with the searched folder, so splitting on that
@@ -287,14 +293,14 @@ Partial Public Class frmFrontOffice
             ' File names must have at least four dash-separated fields, or Arr(3) throws. The
             ' first field is read as a time and the fourth as the phone number.
             Arr = Split(Str3, "-")
-            ' Both sides are compared as plain numbers, not as times. For example, at 09:07:03
-            ' Str1 is "090703", so any file whose first field is above 90694 counts as recent.
-            If Val(Arr(0)) > Val(Str1) - 9 Then
+            ' Both sides are turned into seconds since midnight before they are compared, so a
+            ' file counts as recent when it is less than nine seconds older than now.
+            If HhmmssToSeconds(Val(Arr(0))) > HhmmssToSeconds(Val(Str1)) - 9 Then
 
                 ' The "0" prefix is added to the number taken from the file name.
                 SV = "0" & Arr(3)
             Else
-                SV = ""
+                If SV Is Nothing Then SV = ""
 
             End If
 
