@@ -170,15 +170,16 @@ Partial Public Class frmFrontOffice
         lblDayName.Text = Date.Now.DayOfWeek.ToString
         ' Pads hour and minute to two digits in 24-hour form. For example 9:05 shows "09:05" and
         ' 14:30 shows "14:30".
-        If Date.Now.Hour.ToString.Length > 1 Then
-            lblTime.Text = Date.Now.Hour
+        Dim dtNow As Date = Date.Now
+        If dtNow.Hour.ToString.Length > 1 Then
+            lblTime.Text = dtNow.Hour
         Else
-            lblTime.Text = "0" & Date.Now.Hour
+            lblTime.Text = "0" & dtNow.Hour
         End If
-        If Date.Now.Minute.ToString.Length > 1 Then
-            lblTime.Text &= ":" & Date.Now.Minute
+        If dtNow.Minute.ToString.Length > 1 Then
+            lblTime.Text &= ":" & dtNow.Minute
         Else
-            lblTime.Text &= ":" & "0" & Date.Now.Minute
+            lblTime.Text &= ":" & "0" & dtNow.Minute
         End If
 
         ' The string is compared as a number. 0 shows the tax-inclusive unit price column and any
