@@ -122,6 +122,7 @@ Partial Public Class frmFrontOffice
                     If dtOffers.Rows(0)("ChoseItems").ToString = "True" Then
                         If CDbl(dtOffers.Rows(0)("OfferQty").ToString) = 1 Then
                             ItemDetails.Rows(0)("P_Price1") = dtOffers.Rows(0)("OfferPrice")
+                            If cmdCustumerName.SelectedValue = 1 Then TypePrice = 1
                             prvOfferQty = 1
                             prvOfferPrice = dtOffers.Rows(0)("OfferPrice")
                         End If
@@ -135,8 +136,8 @@ Partial Public Class frmFrontOffice
                     Catch ex As Exception
                     End Try
                     If dtOffers.Rows.Count > 0 Then
-                        ' An active sale offer switches the tier to 2. This method never resets
-                        ' TypePrice, so later taps also use tier 2.
+                        ' An active sale offer switches the tier to 2. Only a single-unit item offer
+                        ' for customer 1 resets TypePrice, so other later taps also use tier 2.
                         TypePrice = 2
 
                         prvOfferQty = 1
@@ -179,6 +180,7 @@ Partial Public Class frmFrontOffice
                             ' the P_Price3 already in ItemDetails.
                             Dim frm As New frm_Msg(Err.Description, False, 0)
                             frm.ShowDialog()
+                            frm.Dispose()
                         End Try
                         ProductPrice = ItemDetails(0)("P_Price3")
                         ProductPrice2 = ItemDetails(0)("P_Price1")
@@ -247,6 +249,7 @@ Partial Public Class frmFrontOffice
                                     If ParamToSearchOfQty > 99999 Then
                                         Dim frm As New frm_Msg(SharedFunction.ChangeMessages("Youhaveenteredbarcodeinsteadofthesaleprice"), False, 0)
                                         frm.ShowDialog()
+                                        frm.Dispose()
                                         Continue While
                                     End If
                                     If PricesOfItemPreTax = 1 Then
@@ -283,6 +286,7 @@ Partial Public Class frmFrontOffice
                                     If ParamToSearchOfQty > 99999 Then
                                         Dim frm As New frm_Msg(SharedFunction.ChangeMessages("Youhaveenteredbarcodeinsteadofthesaleprice"), False, 0)
                                         frm.ShowDialog()
+                                        frm.Dispose()
                                         Continue While
                                     End If
                                     ' On an existing zero-price line, the entered amount is
@@ -343,7 +347,7 @@ Partial Public Class frmFrontOffice
 
                             dtsAllTable.Tables(0).Rows(rowindex)("TotalPrice") = ProductPrice - DiscounValue + (ServiceValue * IIf(QtyInBuffer = "", 1, QtyInBuffer))
                             dtsAllTable.Tables(0).Rows(rowindex)("UnitPriceWithTDS") = ProductPrice - DiscounValue + ServiceValue
-
+                        Else
                             dtsAllTable.Tables(0).Rows(rowindex)("TaxV") = TaxValue * IIf(QtyInBuffer = "", 1, QtyInBuffer)
                             dtsAllTable.Tables(0).Rows(rowindex)("UnitPriceWithTDS") = ProductPrice + TaxValue - DiscounValue + ServiceValue
 
