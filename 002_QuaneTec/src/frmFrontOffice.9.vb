@@ -98,7 +98,9 @@ Partial Public Class frmFrontOffice
                                 ' before the reservation row is reset by the next call.
                                 If (TypeOfSystemIsRestaurant = WithTimeCounter) Then
                                     Dim dt As DataTable = ReservationTables.Get_ReservationTableInformation(nR_ID)
-                                    PrintCrystalReport.SetTheParameterForInternalCrystalReportsWithTime(dt.Rows(0).Item("C_Name"), dt.Rows(0).Item("R_TableNumber"), dt.Rows(0).Item("R_Name"), nR_ID)
+                                    If dt.Rows.Count > 0 Then
+                                        PrintCrystalReport.SetTheParameterForInternalCrystalReportsWithTime(dt.Rows(0).Item("C_Name"), dt.Rows(0).Item("R_TableNumber"), dt.Rows(0).Item("R_Name"), nR_ID)
+                                    End If
                                     'Delete table from Reservation table
                                     ReservationTables.Update_ReservationTableData(nR_ID, 0, False, "", "")
                                 End If
@@ -208,12 +210,13 @@ Partial Public Class frmFrontOffice
                                 End If
 
                                 RefreshIpAdress()
-                            ElseIf UserPassw <> 0 Then
+                            ElseIf UserPassw <> "0" Then
                                 PlayAudioMethod("IncorrectPassword.wav")
                                 Console.Beep()
                                 Console.Beep()
                                 Console.Beep()
                                 Dim frmIncorrectPassword As New frm_Msg(ChangeMessages("Incorrectpasswordpleasetryagain"), False, 0)
+                                frmIncorrectPassword.ShowDialog()
                             End If
                             PASSW.Dispose()
                             ' Every password attempt in this branch leaves here. The common reset,
@@ -504,19 +507,35 @@ Partial Public Class frmFrontOffice
                     ' Image load failures are ignored so a missing file does not stop the order
                     ' check.
                     Try
+                        Dim oldImage As Image = btn_HoldCallCenter.Image
                         btn_HoldCallCenter.Image = Image.FromFile(mypath.FullName & "\Images\" & "call.gif")
+                        If oldImage IsNot Nothing Then
+                            oldImage.Dispose()
+                        End If
                         btn_HoldCallCenter.BackgroundImageLayout = ImageLayout.Zoom
                         Me.BackgroundImageLayout = ImageLayout.Zoom
                     Catch ex As Exception
 
                     End Try
                 Else
+                    Dim shownImage As Image = btn_HoldCallCenter.Image
+                    If shownImage IsNot Nothing Then
+                        btn_HoldCallCenter.Image = Nothing
+                        shownImage.Dispose()
+                    End If
                     Try
                         fs = New FileStream(mypath.FullName & "\Images\" & "callcenter2.jpg", FileMode.Open, FileAccess.Read)
-                        btn_HoldCallCenter.BackgroundImage = Image.FromStream(fs)
-                        fs.Close()
+                        Using fs
+                            Using loaded As Image = Image.FromStream(fs)
+                                Dim oldBackground As Image = btn_HoldCallCenter.BackgroundImage
+                                btn_HoldCallCenter.BackgroundImage = New Bitmap(loaded)
+                                If oldBackground IsNot Nothing Then
+                                    oldBackground.Dispose()
+                                End If
+                            End Using
+                        End Using
                     Catch ex As Exception
-
+                        Debug.Print(ex.Message)
                     End Try
 
                 End If
