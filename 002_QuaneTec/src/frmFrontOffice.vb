@@ -675,6 +675,6 @@ Partial Public Class frmFrontOffice
     ''' mouse_event returns nothing, so it is declared as a Sub. The dwFlags bits decide the action;
     ''' when only MOUSEEVENTF_LEFTUP is set, dx and dy are not read as a move.
     ''' </summary>
-    Public Declare Sub mouse_event Lib "user32" (ByVal dwFlags As Long, ByVal dx As Long, ByVal dy As Long, ByVal cButtons As Long, ByVal dwExtraInfo As Long)
+    Public Declare Sub mouse_event Lib "user32" (ByVal dwFlags As Integer, ByVal dx As Integer, ByVal dy As Integer, ByVal cButtons As Integer, ByVal dwExtraInfo As Integer)
 
 End Class
