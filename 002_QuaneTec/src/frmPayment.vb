@@ -305,9 +305,11 @@ Public Class frmPayment
 
                 Exit Sub
             Else
-                ' AddNewRecord runs before the cheque check and before the paid-amount check in
-                ' DoneAndSave. Its record is stored even if one of those then keeps the form open.
-                AddNewRecord()
+                ' AddNewRecord runs only when the cheque check and the paid-amount check in
+                ' DoneAndSave will pass, so the form closes after its record is stored.
+                If Not (cbCheque.Checked AndAlso tbChequeNo.Text.Length = 0) AndAlso (Change.Text) >= 0 Then
+                    AddNewRecord()
+                End If
             End If
 
         End If
@@ -387,16 +389,18 @@ Public Class frmPayment
             Dim fInfo As New FileInfo(sPath)
             Dim numBytes As Long = fInfo.Length
             'Open FileStream to read file
-            Dim fStream As New FileStream(sPath, FileMode.Open, FileAccess.Read)
+            Using fStream As New FileStream(sPath, FileMode.Open, FileAccess.Read)
 
             'Use BinaryReader to read file stream into byte array.
-            Dim br As New BinaryReader(fStream)
+            Using br As New BinaryReader(fStream)
 
             'When you use BinaryReader, you need to supply number of bytes 
             'to read from file.
             'In this case we want to read entire file. 
             'So supplying total number of bytes.
             data = br.ReadBytes(CInt(numBytes))
+            End Using
+            End Using
             ReadFile = data
         Catch ex As Exception
 
@@ -465,7 +469,7 @@ Public Class frmPayment
             returnVlue = (Change.Text)
             frmFrontOffice.lbl_ChangeValue.Visible = True
             frmFrontOffice.lbl_Change.Visible = True
-            frmFrontOffice.lbl_ChangeValue.Text = Val(Change.Text).ToString("N2")
+            frmFrontOffice.lbl_ChangeValue.Text = CDbl(Change.Text).ToString("N2")
             ' Each checked non-cash box adds one to nNumberOfChecked. Two or more turn the single
             ' payment type into MoreThanOneWay.
             If nNumberOfChecked > 1 Then
@@ -604,12 +608,15 @@ Public Class frmPayment
             ' The outstanding balance is credit paid minus deposits. For example, 300 paid and 120
             ' deposited give 180, which is refused against a limit of 150.
             Dim totalNeeded As Double = 0.0
-            If (dtTotalPaid.Rows.Count > 0 Or dtTotalDepsoit.Rows.Count > 0) Then
-                totalNeeded = Val(dtTotalPaid.Rows(0).Item("TotalPaid").ToString) - Val(dtTotalDepsoit.Rows(0).Item("TotalReceipt").ToString)
+            If dtTotalPaid.Rows.Count > 0 Then
+                totalNeeded = Val(dtTotalPaid.Rows(0).Item("TotalPaid").ToString)
+            End If
+            If dtTotalDepsoit.Rows.Count > 0 Then
+                totalNeeded -= Val(dtTotalDepsoit.Rows(0).Item("TotalReceipt").ToString)
             End If
             Dim totalCredit As Double = dt.Tables(0).Rows(0).Item("Cust_Max").ToString
             ' A zero limit refuses credit outright, whatever the balance.
-            If totalCredit = 0 Then
+            If cbCredit.Checked AndAlso totalCredit = 0 Then
 
                 If modGame.InterfaceLanguage = modGame.InterfaceArabic Then
 
@@ -622,8 +629,10 @@ Public Class frmPayment
                     WithErrors.ShowDialog()
                 End If
 
+                nNumberOfChecked += 1
+                cbCredit.Checked = False
                 Exit Sub
-            ElseIf totalNeeded > totalCredit Then
+            ElseIf cbCredit.Checked AndAlso totalNeeded > totalCredit Then
                 If modGame.InterfaceLanguage = modGame.InterfaceArabic Then
 
 
@@ -634,6 +643,8 @@ Public Class frmPayment
                     Dim WithErrors = New frm_Msg("Can not sell this customer because it exceeded Credit Limit", False, 0)
                     WithErrors.ShowDialog()
                 End If
+                nNumberOfChecked += 1
+                cbCredit.Checked = False
                 Exit Sub
             End If
         End If
@@ -774,9 +785,9 @@ Public Class frmPayment
                 Else
                     If rdbDelivery.Checked = True Then
 
-                        Change.Text = ((ok.Text) - dTotalPrice - dTotalPrice - DeliveryValue).ToString("N2")
+                        Change.Text = ((ok.Text) - dTotalPrice + dTotalTax - DeliveryValue).ToString("N2")
                     Else
-                        Change.Text = ((ok.Text) - dTotalPrice - dTotalPrice).ToString("N2")
+                        Change.Text = ((ok.Text) - dTotalPrice + dTotalTax).ToString("N2")
 
                     End If
                 End If
@@ -805,8 +816,8 @@ Public Class frmPayment
     End Sub
 
     ''' <summary>
-    ''' Enter or F5 with a tender goes through the cheque check. An empty tender is taken as cash
-    ''' and goes straight to DoneAndSave.
+    ''' Enter or F5 with a tender goes through the cheque check. An empty tender goes straight to
+    ''' DoneAndSave, taken as cash when no other method is checked.
     ''' </summary>
     Private Sub ok_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ok.KeyUp
 
@@ -815,7 +826,7 @@ Public Class frmPayment
                 PressDoneButton()
 
             Else
-                nPaymentsType = PaymentsTypes.Cash
+                If nNumberOfChecked = 0 Then nPaymentsType = PaymentsTypes.Cash
                 DoneAndSave()
 
             End If
@@ -1088,8 +1099,8 @@ Public Class frmPayment
 
 
     ''' <summary>
-    ''' Runs on every change update while the COM1 display is on. The display total adds dTotalTax
-    ''' back, unformatted: 10.00 plus 1.60 shows 11.6.
+    ''' Runs on every change update while the COM1 display is on. For a tax-free sale the display
+    ''' total adds dTotalTax back, unformatted: 10.00 plus 1.60 shows 11.6.
     ''' </summary>
     Private Sub Change_TextChanged(sender As Object, e As EventArgs) Handles Change.TextChanged
 
@@ -1100,7 +1111,7 @@ Public Class frmPayment
                 TotalReturn = 0.0
 
             Else
-                TotalReturn = Total.Text + dTotalTax
+                TotalReturn = Total.Text + If(tbTaxFree.Text.Length > 0, dTotalTax, 0)
             End If
             If POSBuissnes.PrintCrystalReport.SetTextForCustomerDisplayCOM("Total : " & TotalReturn & " JD", "Change: " & Change.Text & " JD") = False Then
 
@@ -1140,7 +1151,7 @@ Public Class frmPayment
             ' Index 4 selects All Files.
             .FilterIndex = 4
             If .ShowDialog() = Windows.Forms.DialogResult.OK Then
-                imgCompay.Image = Image.FromFile(.FileName)
+                If imgCompay.Image IsNot Nothing Then imgCompay.Image.Dispose()
                 imagePath = OpenFileDialog1.FileName
                 txtLogoPath.Text = imagePath
                 imgCompay.Image = Image.FromFile(imagePath)
@@ -1166,7 +1177,7 @@ Public Class frmPayment
 
     Private Sub cbGiftVoucher_CheckedChanged(sender As Object, e As EventArgs) Handles cbGiftVoucher.CheckedChanged
         tbGiftNumber.Focus()
-        nPaymentsType = PaymentsTypes.Gift
+        If cbGiftVoucher.Checked Then nPaymentsType = PaymentsTypes.Gift
     End Sub
 
     Private Sub gvGift_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles gvGift.CellContentClick
