@@ -101,7 +101,17 @@ Partial Public Class frmPurchase
         Dim posX As Integer = 0
         ' Item buttons are rebuilt on every call, so the previous group's buttons are removed
         ' first.
+        Dim oldControls(itemOfGroupPNL.Controls.Count - 1) As Control
+        itemOfGroupPNL.Controls.CopyTo(oldControls, 0)
+        Dim panelFont As Font = itemOfGroupPNL.Font
         itemOfGroupPNL.Controls.Clear()
+        For Each oldCtl As Control In oldControls
+            Dim oldImg As Image = oldCtl.BackgroundImage
+            Dim oldFont As Font = oldCtl.Font
+            oldCtl.Dispose()
+            If oldImg IsNot Nothing Then oldImg.Dispose()
+            If oldFont IsNot Nothing AndAlso oldFont IsNot panelFont AndAlso oldFont IsNot Control.DefaultFont Then oldFont.Dispose()
+        Next
 
         If resTable.Rows.Count <> 0 Then
             ' This starts at -1 so the first visible item gets index 0. Hidden rows do not advance
@@ -218,10 +228,12 @@ Partial Public Class frmPurchase
                     AddHandler n.Click, AddressOf DynamicButtonItems_Click
 
                     posX += 1
-                    ' The panel colours are applied after the inactive state is set, so the
-                    ' settings colour replaces the gray text.
+                    ' The panel colours are applied after the inactive state is set; inactive
+                    ' items keep the gray text.
                     lb.BackColor = Color.FromArgb(arrSetting(64).ToString)
-                    lb.ForeColor = Color.FromArgb(arrSetting(65).ToString)
+                    If Convert.ToBoolean(resTable.Rows(i)("P_IsActive")) Then
+                        lb.ForeColor = Color.FromArgb(arrSetting(65).ToString)
+                    End If
                 End If
             Next
 
