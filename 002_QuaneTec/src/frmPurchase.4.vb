@@ -39,90 +39,101 @@ Partial Public Class frmPurchase
         Try
             fs = New FileStream(mypath.FullName & "\Images\BottomLogoOfPage.png", FileMode.Open, FileAccess.Read)
             Me.Panel5.BackgroundImage = Image.FromStream(fs)
-            fs.Close()
         Catch ex As Exception
 
+        Finally
+            If fs IsNot Nothing Then fs.Close()
         End Try
 
         Try
             fs = New FileStream(mypath.FullName & "\Images\Printer.png", FileMode.Open, FileAccess.Read)
             Me.btnPrintLastInvoice.BackgroundImage = Image.FromStream(fs)
-            fs.Close()
         Catch ex As Exception
 
+        Finally
+            If fs IsNot Nothing Then fs.Close()
         End Try
 
         Try
             fs = New FileStream(mypath.FullName & "\Images\Flavors.png", FileMode.Open, FileAccess.Read)
             Me.btnFlavors.BackgroundImage = Image.FromStream(fs)
-            fs.Close()
         Catch ex As Exception
 
+        Finally
+            If fs IsNot Nothing Then fs.Close()
         End Try
 
 
         Try
             fs = New FileStream(mypath.FullName & "\Images\Search.png", FileMode.Open, FileAccess.Read)
             Me.btnSearchAboutItemByName.BackgroundImage = Image.FromStream(fs)
-            fs.Close()
         Catch ex As Exception
 
+        Finally
+            If fs IsNot Nothing Then fs.Close()
         End Try
 
         Try
             fs = New FileStream(mypath.FullName & "\Images\Hold.png", FileMode.Open, FileAccess.Read)
             Me.btnHold.BackgroundImage = Image.FromStream(fs)
-            fs.Close()
         Catch ex As Exception
 
+        Finally
+            If fs IsNot Nothing Then fs.Close()
         End Try
 
         Try
             fs = New FileStream(mypath.FullName & "\Images\Logo.png", FileMode.Open, FileAccess.Read)
             Me.LogoPanel.BackgroundImage = Image.FromStream(fs)
-            fs.Close()
         Catch ex As Exception
 
+        Finally
+            If fs IsNot Nothing Then fs.Close()
         End Try
 
         Try
             fs = New FileStream(mypath.FullName & "\Images\CloseAutoCash.png", FileMode.Open, FileAccess.Read)
             Me.btnCloseAuto.BackgroundImage = Image.FromStream(fs)
-            fs.Close()
         Catch ex As Exception
 
+        Finally
+            If fs IsNot Nothing Then fs.Close()
         End Try
 
 
         Try
             fs = New FileStream(mypath.FullName & "\Images\ItemOfGroup.png", FileMode.Open, FileAccess.Read)
             Me.itemOfGroupPNL.BackgroundImage = Image.FromStream(fs)
-            fs.Close()
         Catch ex As Exception
 
+        Finally
+            If fs IsNot Nothing Then fs.Close()
         End Try
         Try
             fs = New FileStream(mypath.FullName & "\Images\ReceiptVouchers.png", FileMode.Open, FileAccess.Read)
             Me.btnReceiptVouchers.BackgroundImage = Image.FromStream(fs)
-            fs.Close()
         Catch ex As Exception
 
+        Finally
+            If fs IsNot Nothing Then fs.Close()
         End Try
 
         Try
             fs = New FileStream(mypath.FullName & "\Images\Alarm.png", FileMode.Open, FileAccess.Read)
             Me.btnAlart.BackgroundImage = Image.FromStream(fs)
-            fs.Close()
         Catch ex As Exception
 
+        Finally
+            If fs IsNot Nothing Then fs.Close()
         End Try
 
         Try
             fs = New FileStream(mypath.FullName & "\Images\CashDrawer.png", FileMode.Open, FileAccess.Read)
             Me.btnOpenCash.BackgroundImage = Image.FromStream(fs)
-            fs.Close()
         Catch ex As Exception
 
+        Finally
+            If fs IsNot Nothing Then fs.Close()
         End Try
 
     End Sub
