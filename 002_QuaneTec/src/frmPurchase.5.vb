@@ -23,9 +23,9 @@ Partial Public Class frmPurchase
             If TypeOf ctrlLable Is Button Then 'if the Control is Button type then
 
                 If btn.Name = ctrlLable.Name Then
-                    btn.FlatStyle = FlatStyle.Flat
+                    CType(ctrlLable, Button).FlatStyle = FlatStyle.Flat
                 Else
-                    btn.FlatStyle = FlatStyle.Standard
+                    CType(ctrlLable, Button).FlatStyle = FlatStyle.Standard
                 End If
             ElseIf TypeOf ctrlLable Is Label Then
                 If btn.Name.Replace("btn", "lbl") = ctrlLable.Name Then
@@ -290,9 +290,9 @@ Partial Public Class frmPurchase
 
             row("ItemTaxPer") = dt(0).Item("P_Tax") * 100
             ' The empty grid starts numbering at 1. Otherwise the number follows the IndexRow of
-            ' the table row at the grid's last position.
+            ' the newest table row, which sits at position 0.
             If nformationOFOrdersGV.Rows.Count > 0 Then
-                row("IndexRow") = dtsAllTable.Tables(0).Rows(nformationOFOrdersGV.Rows.Count - 1).Item("IndexRow") + 1
+                row("IndexRow") = dtsAllTable.Tables(0).Rows(0).Item("IndexRow") + 1
             Else
                 row("IndexRow") = 1
             End If
