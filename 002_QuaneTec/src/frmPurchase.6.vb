@@ -12,12 +12,12 @@ Partial Public Class frmPurchase
         For Each ctrl As Control In groupItemPNL.Controls
             If TypeOf ctrl Is Button Then
                 If ctrl.Name <> ButtonGroupID Then
-                    btn1.FlatStyle = FlatStyle.Popup
-                    btn1.TextAlign = ContentAlignment.BottomCenter
+                    DirectCast(ctrl, Button).FlatStyle = FlatStyle.Popup
+                    DirectCast(ctrl, Button).TextAlign = ContentAlignment.BottomCenter
 
                 Else
-                    btn1.TextAlign = ContentAlignment.MiddleCenter
-                    btn1.FlatStyle = FlatStyle.Flat
+                    DirectCast(ctrl, Button).TextAlign = ContentAlignment.MiddleCenter
+                    DirectCast(ctrl, Button).FlatStyle = FlatStyle.Flat
                 End If
             End If
 
@@ -37,9 +37,9 @@ Partial Public Class frmPurchase
 
         If dtsAllTable.Tables(0).Rows.Count > 0 Then
 
-            ' Column 2 holds the quantity and column 1 the unit price. Converting to Integer
-            ' rounds a fractional quantity.
-            Dim nQuantity As Integer = dtsAllTable.Tables(0).Rows(nRowCount)(2)
+            ' Column 2 holds the quantity and column 1 the unit price. The quantity is read
+            ' as Decimal so a fractional quantity is kept.
+            Dim nQuantity As Decimal = dtsAllTable.Tables(0).Rows(nRowCount)(2)
             nQuantity = nQuantity + 1
             dtsAllTable.Tables(0).Rows(nRowCount)(2) = nQuantity
             ' Column 3 is the line total. For example, going from 2 to 3 at 1.50 gives 4.50.
@@ -96,7 +96,7 @@ Partial Public Class frmPurchase
                             Next
                         End If
                         Dim obj As New Invoice
-                        If TypeOfSystemIsRestaurant = WithTimeCounter Then
+                        If TypeOfSystemIsRestaurant = WithTimeCounter AndAlso nR_ID <> -1 Then
 
                             Dim dtAls_nR_ID As DataTable = ReservationTables.Get_ReservationTableInformation(nR_ID)
 
@@ -304,7 +304,7 @@ Partial Public Class frmPurchase
                 CostumerID = cmbSuppliersNames.SelectedValue
                 CashierID = dtCashier.Rows(0)("Users_ID")
                 nPointNumber = PointNumber
-                If obj.iOrder_Type_No = 2 Then
+                If iOrder_Type_No = 2 Then
                     If TotalTax > 0 Then
                         ' For order type 2 the delivery charge is grossed up by the general tax
                         ' percent when tax applies. For example, delivery 2.00 at 16 gives 2.32.
