@@ -103,6 +103,7 @@ Start:
                                 ' with the same barcode and a matching DA_ state. The quantities
                                 ' are added, the totals are recomputed and this row is deleted.
                                 For l = 0 To lastRowIndex
+                                    If l = i Then Continue For
                                     If DiscountOn = 0 Then
                                         If dtsAllTable.Tables(0).Rows(i).Item("Barcode") = dtsAllTable.Tables(0).Rows(l).Item("Barcode") And dtsAllTable.Tables(0).Rows(l).Item("ItemName").ToString.StartsWith("DA_") = False Then
                                             dtsAllTable.Tables(0).Rows(l).Item("Quantity") = dtsAllTable.Tables(0).Rows(l).Item("Quantity") + dtsAllTable.Tables(0).Rows(i).Item("Quantity")
