@@ -98,9 +98,8 @@ Partial Public Class frmPurchase
                         ' P_Tax is held as a fraction and shown as a percent, so 0.14 becomes 14.
                         R.Item("ItemTaxPer") = DT(i).Item("P_Tax") * 100
                         If nformationOFOrdersGV.Rows.Count > 0 Then
-                            ' This reads the table by the grid's row count, so it relies on the
-                            ' grid showing every table row in the same count.
-                            R.Item("IndexRow") = dtsAllTable.Tables(0).Rows(nformationOFOrdersGV.Rows.Count - 1).Item("IndexRow") + 1
+                            ' This reads the newest row, which InsertAt below keeps at position 0.
+                            R.Item("IndexRow") = dtsAllTable.Tables(0).Rows(0).Item("IndexRow") + 1
                         Else
                             R.Item("IndexRow") = 1
                         End If
