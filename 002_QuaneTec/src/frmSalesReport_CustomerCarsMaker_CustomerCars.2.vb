@@ -256,10 +256,10 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
             If mtbEndTime.Text.Trim() <> ":" AndAlso ErrorProviderTime.GetError(mtbEndTime).Trim() = "" Then
                 _EndTime = mtbEndTime.Text
             End If
-            ' The grid row index is used as the row index into dtAllMasterInvoice, so this holds
-            ' only while the grid shows the table rows in their original order. The line query
-            ' uses the clicked invoice's own point_No.
-            dtSlaveInv = SalesReport_CustomerCarsMaker.dtGetSlaveInvInformationRpt(dtAllMasterInvoice.Rows(e.RowIndex)("Invoice_No"), CompanyIncludeTax, SalePriceType, dtAllMasterInvoice.Rows(e.RowIndex)("point_No"), cmdTax.SelectedValue, cmdProduct.SelectedValue, cbxAllInvoice.Checked, cmbGroupItem.SelectedValue)
+            ' The clicked grid row is mapped to its own table row, so this holds whatever order
+            ' the grid shows. The line query uses the clicked invoice's own point_No.
+            Dim clickedInv As DataRow = CType(gvAllMasterInvoice.Rows(e.RowIndex).DataBoundItem, DataRowView).Row
+            dtSlaveInv = SalesReport_CustomerCarsMaker.dtGetSlaveInvInformationRpt(clickedInv("Invoice_No"), CompanyIncludeTax, SalePriceType, clickedInv("point_No"), cmdTax.SelectedValue, cmdProduct.SelectedValue, cbxAllInvoice.Checked, cmbGroupItem.SelectedValue)
             Me.gvSlaveInvoice.DataSource = dtSlaveInv
             Dim totalPrice As Double = 0.0
 
@@ -268,9 +268,9 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
                     totalPrice += dtSlaveInv.Rows(indexRow)("TotalPrice")
                 Else
                     If (InterfaceLanguage = InterfaceArabic) Then
-                        ShowMessageFunction("بيانات غير صحيحة في الفاتورة رقم" & Environment.NewLine & " " & dtAllMasterInvoice.Rows(e.RowIndex)("Invoice_No"))
+                        ShowMessageFunction("بيانات غير صحيحة في الفاتورة رقم" & Environment.NewLine & " " & clickedInv("Invoice_No"))
                     Else
-                        ShowMessageFunction("Incorrect Information in invoive No" & Environment.NewLine & " " & dtAllMasterInvoice.Rows(e.RowIndex)("Invoice_No"))
+                        ShowMessageFunction("Incorrect Information in invoive No" & Environment.NewLine & " " & clickedInv("Invoice_No"))
                     End If
 
                 End If
@@ -281,9 +281,9 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
             Me.txtTotalPriceForSelectedInoice.Text = Me.txtTotalPriceForSelectedInoice.Text.Substring(0, Me.txtTotalPriceForSelectedInoice.Text.Length - 1)
             SelectedItemIndexInGVSlave = 0
             Me.lblTotalNumberOfItemOfInvoice.Text = dtSlaveInv.Rows.Count
-            SlaveInv_No = dtAllMasterInvoice.Rows(e.RowIndex)("Invoice_No")
-            PosNo = dtAllMasterInvoice.Rows(e.RowIndex)("point_No")
-            SlaveInv_DateTimeOfSell = dtAllMasterInvoice.Rows(e.RowIndex)("Sell_Date") & " " & dtAllMasterInvoice.Rows(e.RowIndex)("Sell_Time")
+            SlaveInv_No = clickedInv("Invoice_No")
+            PosNo = clickedInv("point_No")
+            SlaveInv_DateTimeOfSell = clickedInv("Sell_Date") & " " & clickedInv("Sell_Time")
             SelectedRowIndex = e.RowIndex
         Else
             SelectedRowIndex = -1
@@ -402,7 +402,8 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
     Private Sub btnPrintSelectedInvoice_Click(sender As Object, e As EventArgs) Handles btnPrintSelectedInvoice.Click
         If dtAllMasterInvoice.Rows.Count > 0 Then
             ' CurrentRow must not be Nothing here.
-            PrintCrystalReport.PrintDetailsOfTheLastInvoiceBySetting(dtAllMasterInvoice.Rows(gvAllMasterInvoice.CurrentRow.Index)("point_No"), False, SlaveInv_No, False, CompanyIncludeTax)
+            Dim currentInv As DataRow = CType(gvAllMasterInvoice.CurrentRow.DataBoundItem, DataRowView).Row
+            PrintCrystalReport.PrintDetailsOfTheLastInvoiceBySetting(currentInv("point_No"), False, currentInv("Invoice_No"), False, CompanyIncludeTax)
         End If
     End Sub
 
