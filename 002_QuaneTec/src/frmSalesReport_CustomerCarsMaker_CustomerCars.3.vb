@@ -47,6 +47,7 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
         Dim app As Microsoft.Office.Interop.Excel.Application = New Microsoft.Office.Interop.Excel.Application()
         Dim Sbook As Microsoft.Office.Interop.Excel.Workbook = app.Workbooks.Add()
         Dim Sheet As Microsoft.Office.Interop.Excel.Worksheet = Sbook.ActiveSheet
+        Try
         Sheet.DisplayRightToLeft = True
         Dim dtTotalSales As DataTable = SalesReportUI.GetSalesByDate(dtpStartDate.Value.ToShortDateString, dtpEndDate.Value.ToShortDateString())
 
@@ -89,9 +90,25 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
             Sbook.Close()
         End If
 
+        Finally
         ' Excel is quit whether or not the workbook was saved.
+        app.DisplayAlerts = False
         app.Quit()
+        releaseObject(Sheet)
+        releaseObject(Sbook)
+        releaseObject(app)
+        End Try
 
+    End Sub
+    ''' <summary>
+    ''' ReleaseComObject throws for an object that is not a COM object; that error is ignored.
+    ''' </summary>
+    Private Sub releaseObject(ByVal obj As Object)
+        Try
+            System.Runtime.InteropServices.Marshal.ReleaseComObject(obj)
+        Catch ex As Exception
+
+        End Try
     End Sub
     Private Sub gvAllMasterInvoice_KeyUp(sender As Object, e As KeyEventArgs) Handles gvAllMasterInvoice.KeyUp
         ' With one row or none there is nowhere to move, so keys are ignored.
@@ -166,16 +183,16 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
         End If
     End Sub
     Private Sub cmdOrderType_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles cmdOrderType.SelectionChangeCommitted
-        ' Expenses are loaded before the invoices because the profit and cash totals read
-        ' lblExpenses.
-        FillExpenses()
-        FillGV_AllMasterInvoice()
         txtTotalCost.Text = "0.000"
         lblExpenses.Text = "0.000"
         lblReceipts.Text = "0.000"
         txtTotalPriceForSelectedInoice.Text = "0.000"
         lblBeginValue.Text = "0.000"
         lblPointValue.Text = "0.000"
+        ' Expenses are loaded before the invoices because the profit and cash totals read
+        ' lblExpenses.
+        FillExpenses()
+        FillGV_AllMasterInvoice()
     End Sub
     Private Sub cbxAllInvoice_CheckedChanged(sender As Object, e As EventArgs) Handles cbxAllInvoice.CheckedChanged
         FillExpenses()
@@ -273,12 +290,13 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
                                       dtAllMasterInvoice.Rows(0).Item("Sell_Time")
 
             Dim dtDiffPrice As DataTable
-            ' If the lookup throws, the method returns here. The difference label, the cash total
-            ' and the invoice box then keep their earlier values.
+            ' If the lookup throws, a message is shown and no difference is added, so the
+            ' remaining totals are still refreshed.
             Try
                 dtDiffPrice = SalesReport_CustomerCarsMaker.dtGetDifferPrice()
             Catch ex As Exception
-                Exit Sub
+                ShowMessageFunction(ex.Message)
+                dtDiffPrice = New DataTable
             End Try
             Dim sumDiffPrice As Double = 0
             If dtDiffPrice.Rows.Count > 0 Then

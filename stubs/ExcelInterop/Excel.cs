@@ -27,6 +27,7 @@ namespace Microsoft.Office.Interop.Excel
         /// <summary>The cells of the active sheet of the last workbook added.</summary>
         public Range Cells => ActiveWorksheet.Cells;
         public Range Columns => ActiveWorksheet.Columns;
+        public bool DisplayAlerts { get; set; }
         public void Quit() { }
 
         Worksheet ActiveWorksheet => (Worksheet)(Workbooks.Last ?? throw new InvalidOperationException("No workbook is open.")).ActiveSheet;
