@@ -88,6 +88,8 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
         lblReceipts.Text = "0.000"
         lblGiftTotalValue.Text = "0.000"
         lblPointValue.Text = "0.000"
+        lblBeginValue.Text = "0.000"
+        lblGiftCard.Text = "0.000"
         Dim DeleveryCount_ As Integer = PrintCrystalReport.GetDeleveryCount(dtpStartDate.Value.ToShortDateString, dtpEndDate.Value.ToShortDateString, cmdCashier.SelectedValue, cmdPoints.SelectedValue, mtbStartTime.Text.Trim, mtbEndTime.Text.Trim, TotalReturnsValue, DeliveryValue, lblExpenses.Text, calDelValWithSalesReport, calDelCostWithSalesReport, cmdCashier.Text)
         Dim DeleveryCost_ As Double
         Dim DeleveryValue_ As Double
@@ -153,8 +155,7 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
         If dt1.Rows.Count > 0 Then
             lblPointValue.Text = Val(dt1.Rows(0).Item("PointValue").ToString).ToString("0.000")
         End If
-        ' If the gift-card query fails, the error is swallowed and lblGiftCard keeps its last
-        ' text.
+        ' If the gift-card query fails, the error is swallowed and lblGiftCard shows 0.000.
         Try
             Dim dtTotalCardGift As DataTable = SalesReportUI.TotalGiftCardData(dtpStartDate.Value.ToShortDateString, dtpEndDate.Value.ToShortDateString, StartTime, EndTime, cmdCashier.SelectedValue, cmdCustomers.SelectedValue, cmdPaymentType.SelectedValue, cmdPoints.SelectedValue)
 
@@ -194,20 +195,18 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
                 End Try
                 Try
                     ' If the user lookup above threw, dtUser is Nothing and this call throws too.
-                    ' The empty Catch then leaves the start time unchanged, and the end time below
+                    ' The Catch then sets the start time to StartTime, and the end time below
                     ' behaves the same way.
                     Dim dtStart As DataTable = UserInOut.GetUserIn(cmdCashier.SelectedValue, dtpStartDate.Value, dtUser.Rows(0).Item("EndShift").ToString).Tables(0)
                     If dtStart.Rows.Count > 0 Then
-                        ' Substring(11, 5) expects ActionTime text laid out as "MM/dd/yyyy
-                        ' HH:mm:ss" and picks out "HH:mm". A one-digit month or day shifts the
-                        ' slice. A string that is too short throws into the empty Catch, and the
-                        ' box keeps its text.
+                        ' ActionTime comes as CONVERT style 120 text, "yyyy-mm-dd hh:mi:ss", so
+                        ' Substring(11, 5) picks out "HH:mm".
                         mtbStartTime.Text = dtStart.Rows(0).Item("ActionTime").ToString.Substring(11, 5)
                     Else
                         mtbStartTime.Text = StartTime
                     End If
                 Catch ex As Exception
-
+                    mtbStartTime.Text = StartTime
                 End Try
                 Try
                     Dim dtEnd As DataTable = UserInOut.GetUserOut(cmdCashier.SelectedValue, dtpEndDate.Value, dtUser.Rows(0).Item("EndShift").ToString).Tables(0)
@@ -217,7 +216,7 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
                         mtbEndTime.Text = EndTime
                     End If
                 Catch ex As Exception
-
+                    mtbEndTime.Text = EndTime
                 End Try
             Else
                 Try
