@@ -28,9 +28,11 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
 
                 End Try
 
+                mtbStartTime.Text = StartTime
+                mtbEndTime.Text = EndTime
                 Try
                     ' dtUserInOut is read outside the Try that filled it. If no user row came
-                    ' back, Rows(0) throws, and the Catch leaves mtbStartTime as it was.
+                    ' back, Rows(0) throws, and mtbStartTime keeps StartTime.
                     Dim dt As DataTable = UserInOut.GetFirstUserIn(dtpStartDate.Value, dtUserInOut.Rows(0)("EndShift").ToString).Tables(0)
                     If dt.Rows.Count > 0 Then
                         ' Characters 11 to 15 of an "MM/dd/yyyy HH:mm:ss" string are the HH:mm
@@ -45,8 +47,7 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
                 End Try
 
                 Try
-                    ' Same dependency on dtUserInOut. On failure the end time keeps its previous
-                    ' text.
+                    ' Same dependency on dtUserInOut. On failure the end time keeps EndTime.
                     Dim dt As DataTable = UserInOut.GetLastUserOut(dtpEndDate.Value, dtUserInOut.Rows(0)("EndShift").ToString).Tables(0)
                     If dt.Rows.Count > 0 Then
                         ' Only the date parts are compared. When the last record falls on today,
@@ -268,11 +269,13 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
             Else
                 ' "HH:mm:ss" is zero-padded and fixed-width, so comparing the strings orders them
                 ' as times. With StartTime "06:00", at 03:10:00 "03:10:00" < "06:00:59" holds, so
-                ' the start date moves back a day. Exactly midnight fails the "> 00:00:00" test.
+                ' the start date is set to the day before the end date; otherwise the end date is
+                ' set to the day after the start date. Another uncheck gives the same dates.
+                ' Exactly midnight fails the "> 00:00:00" test.
                 If DateTime.Now.ToString("HH:mm:ss") > "00:00:00" And DateTime.Now.ToString("HH:mm:ss") < StartTime & ":59" Then
-                    dtpStartDate.Value = DateAdd(DateInterval.Day, -1, dtpStartDate.Value)
+                    dtpStartDate.Value = DateAdd(DateInterval.Day, -1, dtpEndDate.Value)
                 ElseIf StartTime <> "00:00" Then
-                    dtpEndDate.Value = DateAdd(DateInterval.Day, 1, dtpEndDate.Value)
+                    dtpEndDate.Value = DateAdd(DateInterval.Day, 1, dtpStartDate.Value)
 
                 End If
                 ' Unchecked, the range falls back to the StartTime and EndTime values.
