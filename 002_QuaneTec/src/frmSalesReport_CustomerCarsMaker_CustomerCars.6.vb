@@ -113,12 +113,12 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
                     SlaveInv_No = dtAllMasterInvoice.Rows(0).Item("Invoice_No")
                     SlaveInv_DateTimeOfSell = dtAllMasterInvoice.Rows(0).Item("Sell_Date") & " " & dtAllMasterInvoice.Rows(0).Item("Sell_Time")
                     Dim dtTableDiff As System.Data.DataTable
-                    ' If this throws, the sub exits here, so the difference, the cash total and
-                    ' the cleared boxes are not updated.
+                    ' If this throws, the error is shown and no difference rows are summed.
                     Try
                         dtTableDiff = SalesReport_CustomerCarsMaker.dtGetDifferPrice()
                     Catch ex As Exception
-                        Exit Sub
+                        ShowMessageFunction(ex.Message)
+                        dtTableDiff = New System.Data.DataTable
                     End Try
                     Dim SumDiff As Double = 0.0
                     If dtTableDiff.Rows.Count > 0 Then
