@@ -14,6 +14,8 @@ Public Class frmSearchAboutCarOfCustomer
     Public CurrentCounter As Integer = 0
     Dim dtAllCustomer As DataTable
     Dim dtCustomerCars As DataTable
+    Private happyFaceImage As Image
+    Private sadFaceImage As Image
 
     Private Sub frmSearchAboutCarOfCustomer_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
 
@@ -165,7 +167,7 @@ Public Class frmSearchAboutCarOfCustomer
         numeric_(sender, e, ValidType.Dob)
     End Sub
 
-    Private Sub Txt_CurrentCounter_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Txt_CurrentCounter.KeyUp
+    Private Sub Txt_CurrentCounter_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Txt_CurrentCounter.KeyDown
 
         ' Distance is calculated only on Enter, with both a reading and a car number present.
         If e.KeyCode = Keys.Enter And Txt_CurrentCounter.Text <> Nothing And txt_carno.Text <> Nothing Then
@@ -173,7 +175,7 @@ Public Class frmSearchAboutCarOfCustomer
             sCarNumber = txt_carno.Text
             Call CalculateTheDistance()
 
-        ElseIf Txt_CurrentCounter.Text = Nothing Then
+        ElseIf e.KeyCode = Keys.Enter And Txt_CurrentCounter.Text = Nothing Then
 
             Dim FrmMsg As New frm_Msg(SharedFunction.ChangeMessages("Shouldentercurrentcounter"), False, 0)
             FrmMsg.ShowDialog()
@@ -181,7 +183,7 @@ Public Class frmSearchAboutCarOfCustomer
 
             Txt_CurrentCounter.Focus()
 
-        ElseIf txt_carno.Text = Nothing Then
+        ElseIf e.KeyCode = Keys.Enter And txt_carno.Text = Nothing Then
             Dim FrmMsg As New frm_Msg(SharedFunction.ChangeMessages("Shouldentercarnumber"), False, 0)
             FrmMsg.ShowDialog()
             FrmMsg.Dispose()
@@ -245,7 +247,7 @@ Public Class frmSearchAboutCarOfCustomer
         If txt_carno.Text.Trim.Length > 15 And e.KeyCode = Keys.Enter Then
             cardInfo = txt_carno.Text.Split(splitter)
             Dim dt As New DataTable
-            dt = Customer.SelectCustByCard(cardInfo(0).Trim.Substring(cardInfo(0).Length - 16, 16))
+            dt = Customer.SelectCustByCard(cardInfo(0).Trim.Substring(Math.Max(0, cardInfo(0).Trim.Length - 16)))
             Call ClearItems()
             If dt.Rows.Count > 0 Then
                 ' Setting SelectedValue from code raises no SelectionChangeCommitted, so the cars
@@ -359,10 +361,12 @@ Public Class frmSearchAboutCarOfCustomer
             Call arrangeIndex()
             If GridVeiwInfo.Rows(iterateRow).Cells("Remaining").Value >= 0 Then
 
-                RemaingValueImage.Value = Image.FromFile(SharedFunction.sProjectFloders.FullName & "\Images\Car\happy face.jpg")
+                If happyFaceImage Is Nothing Then happyFaceImage = LoadFaceImage("happy face.jpg")
+                RemaingValueImage.Value = happyFaceImage
 
             Else
-                RemaingValueImage.Value = Image.FromFile(SharedFunction.sProjectFloders.FullName & "\Images\Car\sad face.jpg")
+                If sadFaceImage Is Nothing Then sadFaceImage = LoadFaceImage("sad face.jpg")
+                RemaingValueImage.Value = sadFaceImage
 
             End If
             GridVeiwInfo.Rows(iterateRow).Cells("ColImage").Value = RemaingValueImage.Value
@@ -370,6 +374,12 @@ Public Class frmSearchAboutCarOfCustomer
         Next
 
     End Sub
+
+    Private Function LoadFaceImage(ByVal sFileName As String) As Image
+        Using img As Image = Image.FromFile(SharedFunction.sProjectFloders.FullName & "\Images\Car\" & sFileName)
+            Return New Bitmap(img)
+        End Using
+    End Function
     ''' <summary>
     ''' Restores the column order after each rebind, looking each column up by name.
     ''' </summary>
