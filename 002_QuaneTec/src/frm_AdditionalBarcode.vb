@@ -39,6 +39,7 @@ Public Class frm_AdditionalBarcode
                 If POSBuissnes.Product.DeleteAdditionalBarcode(gvAdditional.Rows(index).Cells("Col_AdditionalBarcode").Value.ToString, variables.CompID, variables.LocalBranchNo) Then
                     Dim msg As New frm_Msg((SharedFunction.ChangeMessages("DeleteAdditonal")) & " " & gvAdditional.Rows(index).Cells("Col_AdditionalBarcode").Value.ToString, False, 0)
                     msg.ShowDialog()
+                    msg.Dispose()
                 End If
 
             End If
@@ -106,12 +107,12 @@ Public Class frm_AdditionalBarcode
     Private Sub AddAdditionalBarcode()
         Dim bl_GridTakeBarcode As Boolean = False
         ' A code is refused if it is the main barcode, already in the grid, or already stored.
-        If txtBarcod.Text = MainBarcode Then
+        If txtBarcod.Text.Trim = MainBarcode Then
             bl_GridTakeBarcode = True
         End If
         If bl_GridTakeBarcode = False Then
             For Each row As DataGridViewRow In gvAdditional.Rows
-                If row.Cells("Col_AdditionalBarcode").Value = txtBarcod.Text Or txtBarcod.Text = "" Then
+                If row.Cells("Col_AdditionalBarcode").Value = txtBarcod.Text.Trim Or txtBarcod.Text = "" Then
                     bl_GridTakeBarcode = True
                     Exit For
                 End If
@@ -119,7 +120,7 @@ Public Class frm_AdditionalBarcode
         End If
         If bl_GridTakeBarcode = False Then
             Dim dt As New DataTable
-            dt = POSBuissnes.Product.TestAdditionalCode(txtBarcod.Text, variables.CompID, variables.LocalBranchNo)
+            dt = POSBuissnes.Product.TestAdditionalCode(txtBarcod.Text.Trim, variables.CompID, variables.LocalBranchNo)
             If dt.Rows.Count > 0 Then
                 bl_GridTakeBarcode = True
             End If
@@ -127,6 +128,7 @@ Public Class frm_AdditionalBarcode
         If txtBarcod.Text.Trim = "" Then
             Dim msg As New frm_Msg(SharedFunction.ChangeMessages("PleaseAddAddiBarcode"), False, 0)
             msg.ShowDialog()
+            msg.Dispose()
             Return
         End If
         If bl_GridTakeBarcode = False Then
@@ -135,6 +137,7 @@ Public Class frm_AdditionalBarcode
         Else
             Dim msg As New frm_Msg(SharedFunction.ChangeMessages("ThisBarcodeUsedBefore"), False, 0)
             msg.ShowDialog()
+            msg.Dispose()
         End If
         txtBarcod.Text = ""
     End Sub
@@ -143,6 +146,7 @@ Public Class frm_AdditionalBarcode
             If txtBarcod.Text.Trim = "" Then
                 Dim msg As New frm_Msg(SharedFunction.ChangeMessages("PleaseAddAddiBarcode"), False, 0)
                 msg.ShowDialog()
+                msg.Dispose()
                 Return
             End If
             AddAdditionalBarcode()
