@@ -43,11 +43,11 @@ Public Class frm_AllInvoiceOfTheSevenDays
             CB_ReturnCash.Checked = True
             SelectcashLoad = True
         Else
-            CB_ReturnPoints.Visible = True
+            CB_ReturnPoints.Visible = modGame.ActiveSalesPoints
             ' Setting 261 sets the default refund: when it reads False, cash is preselected,
-            ' otherwise points.
+            ' otherwise points, unless sales points are inactive.
             Dim SettingAll() As String = programsettings.GetAllSettings(modGame.PointNumber, variables.CompID, variables.LocalBranchNo)
-            If SettingAll(261) = False Then
+            If SettingAll(261) = False OrElse modGame.ActiveSalesPoints = False Then
                 CB_ReturnCash.Checked = True
                 Me.ReturnCash = True
             Else
@@ -74,6 +74,7 @@ Public Class frm_AllInvoiceOfTheSevenDays
         End If
         If modGame.ActiveSalesPoints = False Then
             Me.ReturnCash = True
+            Me.ReturnPoins = False
             CB_ReturnCash.Visible = False
             CB_ReturnPoints.Visible = False
             Return
@@ -97,15 +98,16 @@ Public Class frm_AllInvoiceOfTheSevenDays
     End Sub
 
     ''' <summary>
-    ''' A header click gives RowIndex -1. The grid row index is used directly as the DataTable row
-    ''' index, so they match only while the grid shows the table in its own order.
+    ''' A header click gives RowIndex -1. The data is read from the table row bound to the clicked
+    ''' grid row, so it matches whatever order the grid shows.
     ''' </summary>
     Private Sub gvAllMasterInvoice_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles gvAllMasterInvoice.CellClick
         If e.RowIndex <> -1 Then
 
-            SlaveInv_No = dtAllMasterInvoice.Rows(e.RowIndex).Item("Invoice_No")
-            SelectedPos = dtAllMasterInvoice.Rows(e.RowIndex).Item("point_No")
-            StoreNo = dtAllMasterInvoice.Rows(e.RowIndex).Item("Store_No")
+            Dim ClickedRow As DataRow = CType(gvAllMasterInvoice.Rows(e.RowIndex).DataBoundItem, DataRowView).Row
+            SlaveInv_No = ClickedRow.Item("Invoice_No")
+            SelectedPos = ClickedRow.Item("point_No")
+            StoreNo = ClickedRow.Item("Store_No")
             SelectedRowIndex = e.RowIndex
             ShowOrHideBtnReturnPointsWithCash()
         Else
@@ -145,8 +147,8 @@ Public Class frm_AllInvoiceOfTheSevenDays
                     SelectedRowIndex = gvAllMasterInvoice.Rows.Count - 1
                 End If
                 If SelectedRowIndex > -1 AndAlso SelectedRowIndex < gvAllMasterInvoice.Rows.Count Then
-                    SlaveInv_No = dtAllMasterInvoice.Rows(gvAllMasterInvoice.CurrentRow.Index).Item("Invoice_No")
-                    SelectedPos = dtAllMasterInvoice.Rows(gvAllMasterInvoice.CurrentRow.Index).Item("point_No")
+                    SlaveInv_No = CType(gvAllMasterInvoice.CurrentRow.DataBoundItem, DataRowView).Row.Item("Invoice_No")
+                    SelectedPos = CType(gvAllMasterInvoice.CurrentRow.DataBoundItem, DataRowView).Row.Item("point_No")
 
 
                 End If
@@ -200,7 +202,7 @@ Public Class frm_AllInvoiceOfTheSevenDays
     ''' </summary>
     Private Sub frmAllInvoiceOfTheSevenDays_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.F3 Then
-            If SelectedRowIndex <> 0 Then
+            If SelectedRowIndex <> -1 Then
                 btnPrintSelectedInvoice_Click(sender, e)
             End If
         End If
@@ -223,9 +225,9 @@ Public Class frm_AllInvoiceOfTheSevenDays
                 CB_ReturnCash.Checked = True
                 SelectcashLoad = True
             Else
-                CB_ReturnPoints.Visible = True
+                CB_ReturnPoints.Visible = modGame.ActiveSalesPoints
                 Dim SettingAll() As String = programsettings.GetAllSettings(modGame.PointNumber, variables.CompID, variables.LocalBranchNo)
-                If SettingAll(261) = False Then
+                If SettingAll(261) = False OrElse modGame.ActiveSalesPoints = False Then
                     CB_ReturnCash.Checked = True
                     Me.ReturnCash = True
                 Else
@@ -272,12 +274,15 @@ Public Class frm_AllInvoiceOfTheSevenDays
     End Sub
 
     ''' <summary>
-    ''' SelectedInvoice comes from the last click, key move or refill, while StoreNo comes from the
-    ''' current row. Setting DialogResult closes the modal dialog.
+    ''' SelectedInvoice, SelectedPos and StoreNo all come from the current row. Setting
+    ''' DialogResult closes the modal dialog.
     ''' </summary>
     Private Sub btnPrintSelectedInvoice_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_SelectedRetInvoice.Click
         If gvAllMasterInvoice.Rows.Count > 0 Then
             StoreNo = gvAllMasterInvoice.CurrentRow.Cells("Col_StoreNo").Value
+            Dim CurrentInv As DataRow = CType(gvAllMasterInvoice.CurrentRow.DataBoundItem, DataRowView).Row
+            SlaveInv_No = CurrentInv.Item("Invoice_No")
+            SelectedPos = CurrentInv.Item("point_No")
             SelectedInvoice = SlaveInv_No
             Me.DialogResult = Windows.Forms.DialogResult.OK
         End If
