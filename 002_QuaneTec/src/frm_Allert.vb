@@ -27,6 +27,7 @@ Public Class frm_Allert
         Call brtn_Keyboard1_Click(sender, e)
     End Sub
     Private Sub frmAllert_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        UnVisibleKeyBoard()
         Call gModule.VisibleBtn(Me, Me.MdiParent)
     End Sub
 #End Region
