@@ -238,9 +238,9 @@ Public Class frm_ExpensesType
         Me.Close()
     End Sub
     Private Sub txtExpTypeAName_GotFouces(ByVal Sender As Object, ByVal e As System.EventArgs) Handles txtExpTypeAName.GotFocus
-        ' The Arabic box uses installed input language 1 and the English box uses 0, so at least
-        ' two must be installed.
-        InputLanguage.CurrentInputLanguage = InputLanguage.InstalledInputLanguages(1)
+        ' The Arabic box uses installed input language 1, when there is one, and the English box
+        ' uses 0.
+        If InputLanguage.InstalledInputLanguages.Count > 1 Then InputLanguage.CurrentInputLanguage = InputLanguage.InstalledInputLanguages(1)
         txtExpTypeAName.SelectAll()
     End Sub
     Private Sub txtExpTypeEName_GotFouces(ByVal Sender As Object, ByVal e As System.EventArgs) Handles txtExpTypeEName.GotFocus
