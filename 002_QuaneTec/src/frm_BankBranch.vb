@@ -15,9 +15,9 @@ Public Class frm_BankBranch
 
     End Sub
     Private Sub txtBankBranchAName_GotFocus(sender As Object, e As EventArgs) Handles txtBankBranchAName.GotFocus
-        ' The Arabic name field switches to the second installed input language. This needs at
-        ' least two installed languages, or the index is out of range.
-        InputLanguage.CurrentInputLanguage = InputLanguage.InstalledInputLanguages(1)
+        ' The Arabic name field switches to the second installed input language, when there is
+        ' one.
+        If InputLanguage.InstalledInputLanguages.Count > 1 Then InputLanguage.CurrentInputLanguage = InputLanguage.InstalledInputLanguages(1)
     End Sub
 
     Private Sub txtBankBranchAName_LostFocus(sender As Object, e As EventArgs) Handles txtBankBranchAName.LostFocus
