@@ -172,8 +172,8 @@ Public Class frm_Bank
     End Sub
  
     Private Sub txtBankAName_GotFocus(sender As Object, e As EventArgs) Handles txtBankAName.GotFocus
-        ' Index 1 needs at least two installed input languages; with only one, this throws.
-        InputLanguage.CurrentInputLanguage = InputLanguage.InstalledInputLanguages(1)
+        ' Index 1 is taken only when at least two input languages are installed.
+        If InputLanguage.InstalledInputLanguages.Count > 1 Then InputLanguage.CurrentInputLanguage = InputLanguage.InstalledInputLanguages(1)
     End Sub
 
     Private Sub txtBankEName_GotFocus(sender As Object, e As EventArgs) Handles txtBankEName.GotFocus
