@@ -311,9 +311,8 @@ Public Class frm_CustomerGroup
 
 #Region "Textbox"
     Private Sub txtCustGName_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCustGName.GotFocus
-        ' Uses the second installed input language, so at least two must be installed or this
-        ' throws.
-        InputLanguage.CurrentInputLanguage = InputLanguage.InstalledInputLanguages(1)
+        ' Uses the second installed input language, when there is one.
+        If InputLanguage.InstalledInputLanguages.Count > 1 Then InputLanguage.CurrentInputLanguage = InputLanguage.InstalledInputLanguages(1)
     End Sub
     ''' <summary>
     ''' Shared by four controls: Enter moves focus to the next control.
