@@ -317,9 +317,9 @@ Public Class frm_InvoiceCustomerGroup
 
     Private Sub txtCustGName_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCustGName.GotFocus
 
-        ' This switches to the second installed input language for the Arabic name. LostFocus
-        ' restores index 0.
-        System.Windows.Forms.InputLanguage.CurrentInputLanguage = System.Windows.Forms.InputLanguage.InstalledInputLanguages(1)
+        ' This switches to the second installed input language for the Arabic name, when there is
+        ' one. LostFocus restores index 0.
+        If System.Windows.Forms.InputLanguage.InstalledInputLanguages.Count > 1 Then System.Windows.Forms.InputLanguage.CurrentInputLanguage = System.Windows.Forms.InputLanguage.InstalledInputLanguages(1)
 
     End Sub
 
