@@ -278,8 +278,8 @@ Public Class frm_SearchAboutItemByPartOfName
         SharedFunction.ChangeLanguage(Me)
         SharedFunction.ChangeLanguageGrid(GV_ItemInformationByName)
         If InterfaceLanguage = InterfaceArabic Then
-            ' This picks the second installed input language and throws if only one is installed.
-            System.Windows.Forms.InputLanguage.CurrentInputLanguage = System.Windows.Forms.InputLanguage.InstalledInputLanguages(1)
+            ' This picks the second installed input language, when there is one.
+            If System.Windows.Forms.InputLanguage.InstalledInputLanguages.Count > 1 Then System.Windows.Forms.InputLanguage.CurrentInputLanguage = System.Windows.Forms.InputLanguage.InstalledInputLanguages(1)
         Else
             ChangeLang("En")
         End If
