@@ -284,9 +284,9 @@ Public Class frm_Store
 #End Region
 #Region " Some Custom Codes "
     Private Sub txtStoreAName_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtStoreAName.GotFocus
-        ' The Arabic name switches to the second installed input language and the English name to
-        ' the first. This needs at least two installed languages.
-        System.Windows.Forms.InputLanguage.CurrentInputLanguage = System.Windows.Forms.InputLanguage.InstalledInputLanguages(1)
+        ' The Arabic name switches to the second installed input language, when there is one, and
+        ' the English name to the first.
+        If System.Windows.Forms.InputLanguage.InstalledInputLanguages.Count > 1 Then System.Windows.Forms.InputLanguage.CurrentInputLanguage = System.Windows.Forms.InputLanguage.InstalledInputLanguages(1)
     End Sub
     Private Sub txtStoreEName_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtStoreEName.GotFocus
         System.Windows.Forms.InputLanguage.CurrentInputLanguage = System.Windows.Forms.InputLanguage.InstalledInputLanguages(0)
