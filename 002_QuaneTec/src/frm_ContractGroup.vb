@@ -447,9 +447,10 @@ Public Class frm_ContractGroup
 
     Private Sub txtCustGName_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCustGName.GotFocus
 
-        ' Switches to the second installed input language for typing the Arabic name; LostFocus
-        ' switches back to the first. The order is that of the machine's installed list.
-        InputLanguage.CurrentInputLanguage = InputLanguage.InstalledInputLanguages.Item(1)
+        ' Switches to the second installed input language, when there is one, for typing the
+        ' Arabic name; LostFocus switches back to the first. The order is that of the machine's
+        ' installed list.
+        If InputLanguage.InstalledInputLanguages.Count > 1 Then InputLanguage.CurrentInputLanguage = InputLanguage.InstalledInputLanguages.Item(1)
 
     End Sub
 
