@@ -141,6 +141,33 @@ Public Class QuaneTecNewDatabaseTests
         Assert.Equal(64, CInt(db.Scalar("SELECT MAX(R_TableNumber) FROM TableReservation WHERE R_Name = N'Garden'")))
     End Sub
 
+    ' A table whose picture name is already in the Images folder gets the picked picture there,
+    ' and the picked file stays where it was.
+    <Fact>
+    Public Sub TablePictureOverAStoredOneKeepsThePickedFile()
+        Dim images = Path.Combine(db.Folder, "..", "Images")
+        Directory.CreateDirectory(images)
+        Dim picked = Path.Combine(db.Folder, "terrace-photo.png")
+        Using bmp As New Drawing.Bitmap(4, 4)
+            bmp.Save(picked, Drawing.Imaging.ImageFormat.Png)
+        End Using
+        File.WriteAllText(Path.Combine(images, "Terrace.png"), "old")
+        OnSta(Sub()
+                  Using card As New Frm_AddBilliardsTables("ADD", 0)
+                      card.Show()
+                      card.txtRepeatTable.Text = "1"
+                      card.txtTableNo.Text = "71"
+                      card.txtTableName.Text = "Terrace"
+                      card.txtBarcodeTable.Text = "T71"
+                      card.PictureBox1.ImageLocation = picked
+                      WhenOpen(Of frm_Msg)(Sub(m) m.Close())
+                      card.btn_StripSave.PerformClick()
+                  End Using
+              End Sub)
+        Assert.True(File.Exists(picked))
+        Assert.Equal(File.ReadAllBytes(picked), File.ReadAllBytes(Path.Combine(images, "Terrace.png")))
+    End Sub
+
     ' The customer group card's status list shows the statuses' English names.
     <Fact>
     Public Sub CustomerGroupStatusListShowsItsNames()

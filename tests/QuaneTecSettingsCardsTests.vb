@@ -145,6 +145,27 @@ Public Class QuaneTecSettingsCardsTests
         Assert.Equal(7.5, CDbl(db.Scalar("SELECT Cust_Group_Discount FROM CustomersGroups WHERE Cust_Group_ID = 2824")))
     End Sub
 
+    ' The group's Arabic name box takes the focus for an update on a till with one keyboard
+    ' language, as this machine has.
+    <Fact>
+    Public Sub CustomerGroupNameTakesTheFocusWithOneKeyboardLanguage()
+        Dim thrown As Exception = Nothing
+        Dim record As Threading.ThreadExceptionEventHandler = Sub(s, e) thrown = e.Exception
+        AddHandler Application.ThreadException, record
+        Try
+            OnSta(Sub()
+                      Using card As New frm_CustomerGroup
+                          card.Show()
+                          card.btn_StripUpdate.PerformClick()
+                          Application.DoEvents()
+                      End Using
+                  End Sub)
+        Finally
+            RemoveHandler Application.ThreadException, record
+        End Try
+        Assert.Null(thrown)
+    End Sub
+
     ' A contract group of status 2 chosen on its card shows its status, and its update is saved.
     <Fact>
     Public Sub ContractGroupOfStatusTwoShowsItsStatusAndSavesItsUpdate()
