@@ -472,9 +472,9 @@ Public Class frm_GroupTableBilliards
             System.IO.File.Copy(SourcePath, DistenationPath, True)
         Else
             Try
-                ' File.Replace requires the destination to exist already. When it throws, for
-                ' example for a new group, the Copy below with overwrite takes over.
-                System.IO.File.Replace(SourcePath, DistenationPath, True)
+                ' The copy overwrites an older picture of the group. When it throws, the Copy
+                ' below is tried once more.
+                System.IO.File.Copy(SourcePath, DistenationPath, True)
 
             Catch ex As Exception
                 Try
