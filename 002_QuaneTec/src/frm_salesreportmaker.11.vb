@@ -259,17 +259,18 @@ Partial Public Class frm_salesreportmaker
                     End If
 
                     oBook.SaveAs(pathCsv)
-                    oBook.Close()
                 End If
-
-
-                oExcel.Quit()
 
             Catch ex As Exception
                 ' Every failure, not only a missing Office install, shows the install-Office
                 ' message.
                 Dim _frmmsg As New frm_Msg(ChangeMessages("installMicrosoftOffice"), False, 0)
                 _frmmsg.ShowDialog()
+            Finally
+                ' The workbook is closed and Excel quit whether the save was made, cancelled or
+                ' failed.
+                oBook.Close(False)
+                oExcel.Quit()
             End Try
         End If
     End Sub
