@@ -94,6 +94,40 @@ Public Class QuaneTecMainMenuTests
                       End Sub)
     End Sub
 
+    ' The waiting report's send button texts the customers of the marked held orders only.
+    <Fact>
+    Public Sub WaitingReportTextsOnlyTheMarkedOrders()
+        db.Scalar("INSERT INTO Customers (Cust_ID, Cust_Name, Cust_Phone, CompID, BranchID) VALUES (721, N'Marked 721', N'0797210721', 1, 1), (722, N'Unmarked 722', N'0797220722', 1, 1)")
+        db.Scalar("INSERT INTO Hold_Table (Hold_Number, Hold_Status, HoldTime, CasheerNo, PointNo, BranchNo, CustomerID, CompID, BranchID) VALUES (4721, 1, GETDATE(), 1, 1, 1, 721, 1, 1), (4722, 1, GETDATE(), 1, 1, 1, 722, 1, 1)")
+        db.Scalar("INSERT INTO SlaveTable (Table_No, Item_Barcode, Ptoducts_Desc, Qty, Sell_Price, IndexRow, BranchID) VALUES (4721, '47210', N'Tea', 1, 1.5, 1, 1), (4722, '47220', N'Tea', 1, 1.5, 1, 1)")
+        Dim gateway = If(Environment.GetEnvironmentVariable("POS_WEBAPI"), "http://127.0.0.1:5080/") & "sms"
+        Dim text = "Ready" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        ' The screen sends with the first SMS setting.
+        db.Scalar("DELETE FROM Tbl_SMS")
+        db.Scalar("INSERT INTO Tbl_SMS (SendMsgToCust, KeyNo, MsgText, LinkUrl, SendTime, SubCat) VALUES (1, 962, N'" & text & "', N'" & gateway & "', GETDATE(), 0)")
+        Try
+            Screens.OnSta(Sub()
+                              Using main As New MainForm("")
+                                  main.dtAdministratorInformation = User.GetUserInformations_ByIDAndPassword(1, "1", 1, 1).Tables(0)
+                                  main.Show()
+                                  main.تقريرالانتظارToolStripMenuItem.PerformClick()
+                                  Dim report = main.MdiChildren.OfType(Of Frm_HoldSMS)().Single()
+                                  report.gv_master.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CInt(r.Cells("Col_Invoice_No").Value) = 4721).Cells("Col_Chk").Value = True
+                                  ' The screen shows the gateway's answer in a message box.
+                                  Dim answer As New Windows.Forms.Timer With {.Interval = 200, .Enabled = True}
+                                  AddHandler answer.Tick, Sub() Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList().ForEach(Sub(f) f.Close())
+                                  report.Button2.PerformClick()
+                                  answer.Dispose()
+                              End Using
+                          End Sub)
+        Finally
+            db.Scalar("DELETE FROM Tbl_SMS WHERE MsgText = N'" & text & "'")
+        End Try
+        Dim kept = New Net.WebClient().DownloadString(gateway)
+        Assert.Contains("""mobile_number"":""9620797210721"",""msg"":""" & text & """", kept)
+        Assert.DoesNotContain("""mobile_number"":""9620797220722"",""msg"":""" & text & """", kept)
+    End Sub
+
     ' The connection code typed on the main window, after Shift, Ctrl and Alt alone and with Shift
     ' held, opens the connection window; it saves the server and the database in a new folder's
     ' CS.txt, and the program there lists that database's users.
