@@ -56,6 +56,33 @@ Public Class QuaneTecScreensTests
               End Sub)
     End Sub
 
+    ' Closing the first-run wizard and answering No keeps it open, and the setup flag stays as it
+    ' was, so the wizard still runs at the next start.
+    <Fact>
+    Public Sub WizardKeptOpenOnClosingKeepsTheSetupFlag()
+        Dim folder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))).FullName
+        File.WriteAllText(Path.Combine(folder, "Setup mass.txt"), "1")
+        Dim open As Boolean
+        Try
+            OnSta(Sub()
+                      Dim no As New Windows.Forms.Timer With {.Interval = 200, .Enabled = True}
+                      AddHandler no.Tick, Sub() Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList().ForEach(Sub(f) f.DialogResult = DialogResult.No)
+                      Using wizard As New Frm_LanguageSetting
+                          wizard.Show()
+                          Directory.SetCurrentDirectory(folder)
+                          wizard.Close()
+                          open = wizard.Visible
+                          Directory.SetCurrentDirectory(db.Folder)
+                      End Using
+                      no.Dispose()
+                  End Sub)
+            Assert.True(open)
+            Assert.Equal("1", File.ReadAllText(Path.Combine(folder, "Setup mass.txt")))
+        Finally
+            Directory.SetCurrentDirectory(db.Folder)
+        End Try
+    End Sub
+
     ' A time typed wrong on the cash enquiry is told in the sentence that the screen hands to the
     ' message.
     <Fact>
