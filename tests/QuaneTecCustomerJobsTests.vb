@@ -159,10 +159,12 @@ Public Class QuaneTecCustomerJobsTests
     End Sub
 
     ' An SMS to a customer group goes to the gateway typed on the screen, one per customer with a
-    ' phone (the web API stand-in, POS_WEBAPI or port 5080).
+    ' phone (the web API stand-in, POS_WEBAPI or port 5080), with its text whole; a phone that is
+    ' not all digits is passed over, not the rest of the group.
     <Fact>
     Public Sub SmsToACustomerGroupReachesTheGateway()
         db.Scalar("INSERT INTO CustomersGroups (Cust_Group_ID, Cust_Group_Name, Cust_Group_NameEng, Cust_Group_Status, CompID, BranchID) VALUES (705, N'SMS 705', N'SMS 705', 1, 1, 1)")
+        db.Scalar("INSERT INTO Customers (Cust_ID, Cust_Grp_No, Cust_Name, Cust_Phone, CompID, BranchID) VALUES (700, 705, N'Sms 700', N'079 705 0700', 1, 1)")
         db.Scalar("INSERT INTO Customers (Cust_ID, Cust_Grp_No, Cust_Name, Cust_Phone, CompID, BranchID) VALUES (705, 705, N'Sms 705', N'0797050705', 1, 1)")
         Dim gateway = If(Environment.GetEnvironmentVariable("POS_WEBAPI"), "http://127.0.0.1:5080/") & "sms"
         OnSta(Sub()
@@ -172,7 +174,7 @@ Public Class QuaneTecCustomerJobsTests
                       sms.Cmb_SubCat.SelectedValue = 705
                       sms.txt_Link.Text = gateway
                       sms.txt_KeyNo.Text = "962"
-                      sms.txt_MsgText.Text = "Offer705"
+                      sms.txt_MsgText.Text = "Offer705 & more"
                       ' The screen shows the gateway's answer in a message box.
                       Dim answer As New Windows.Forms.Timer With {.Interval = 200, .Enabled = True}
                       AddHandler answer.Tick, Sub() Application.OpenForms.OfType(Of Form)().Where(Function(f) f IsNot sms).ToList().ForEach(Sub(f) f.Close())
@@ -181,7 +183,8 @@ Public Class QuaneTecCustomerJobsTests
                   End Using
               End Sub)
         Dim kept = New Net.WebClient().DownloadString(gateway)
-        Assert.Contains("""mobile_number"":""962797050705"",""msg"":""Offer705""", kept)
+        ' The stand-in writes "&" as \u0026.
+        Assert.Contains("""mobile_number"":""962797050705"",""msg"":""Offer705 \u0026 more""", kept)
     End Sub
 
     ' A supplier saved with its account is copied into the chart of accounts by the accounting
