@@ -152,7 +152,7 @@ Public Class frmSearchAboutCarOfCustomer
         Txt_Distance.Text = Nothing
 
         txt_carno.Text = gvItemInformationByName.Rows(e.RowIndex).Cells("Cust_CarNumber").Value
-        dtCustomerCars = CustomerCars.CustomerCars_ByCarNumber(Val(txt_carno.Text))
+        dtCustomerCars = CustomerCars.CustomerCars_ByCarNumber(txt_carno.Text.Trim)
         nCutomerID = gvItemInformationByName.Rows(e.RowIndex).Cells("Cust_ID").Value
         sCarNumber = gvItemInformationByName.Rows(e.RowIndex).Cells("Cust_CarNumber").Value
         ' Picking another car throws away any reading taken for the previous one.
@@ -291,7 +291,7 @@ Public Class frmSearchAboutCarOfCustomer
             If e.KeyCode = Keys.Enter Then
 
                 ' Shorter input is taken as a car number.
-                dtCustomerCars = CustomerCars.CustomerCars_ByCarNumber(Val(txt_carno.Text))
+                dtCustomerCars = CustomerCars.CustomerCars_ByCarNumber(txt_carno.Text.Trim)
 
                 If dtCustomerCars.Rows.Count > 0 Then
                     sCarNumber = Val(txt_carno.Text)
