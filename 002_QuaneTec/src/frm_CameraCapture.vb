@@ -342,12 +342,16 @@ Public Class frm_CameraCapture
         End Try
         If CaptureType = 2 Then
             Dim imgtest As New Bitmap(110, 110)
-            imgtest = New Bitmap(Image.FromFile(Directory.GetCurrentDirectory + "/GifImgs/TakeImage.bmp"), 110, 110)
+            Using img As Image = Image.FromFile(Directory.GetCurrentDirectory + "/GifImgs/TakeImage.bmp")
+                imgtest = New Bitmap(img, 110, 110)
+            End Using
             PictureBoxShowItem.Image = imgtest
         ElseIf CaptureType = 4 Then
             ' Type 4 keeps a 581x451 copy; type 2 keeps a 110x110 copy.
             Dim imgtest As New Bitmap(581, 451)
-            imgtest = New Bitmap(Image.FromFile(Directory.GetCurrentDirectory + "/GifImgs/TakeImage.bmp"), 581, 451)
+            Using img As Image = Image.FromFile(Directory.GetCurrentDirectory + "/GifImgs/TakeImage.bmp")
+                imgtest = New Bitmap(img, 581, 451)
+            End Using
             PictureBoxShowItem.Image = imgtest
         End If
     End Sub
