@@ -221,6 +221,40 @@ Public Class QuaneTecFrontOfficeTests
         Assert.Equal(1.0, CDbl(db.Scalar("SELECT SUM(Qty) FROM SlaveReturnsProduct WHERE Item_Barcode = N'9483'")))
     End Sub
 
+    ' The return's invoice list (newest first) sorted by its invoice column, oldest first: the row
+    ' clicked is the invoice taken.
+    <Fact>
+    Public Sub SortedReturnListTakesTheClickedInvoice()
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_Tax, P_Price1, P_IsActive, CompID, BranchID) VALUES (N'9484', N'9484', N'Lemonade', N'Lemonade', 1, 4, 1, 1, 1)")
+        Dim shown = -1, taken = -2
+        Screens.OnSta(Sub()
+                          Using frm As New frmFrontOffice
+                              frm.dtCashier = UserData.SelectUserInformations_ByIDAndPassword(1, "1", 1, 1).Tables(0)
+                              frm.Show()
+                              For sale = 1 To 2
+                                  frm.tbBarCode.Text = "9484"
+                                  frm.AddProductToGVByBarcode(False)
+                                  Screens.WhenOpen(Of frmPayment2)(Sub(p) Screens.Press(p, "BtnCash", "btnDone"))
+                                  frm.btn_Total.PerformClick()
+                              Next
+                          End Using
+                          POSBuissnes.SalesReportMaker.CustInfo = ""
+                          POSBuissnes.SalesReportMaker.BarcodeInfo = ""
+                          Using list As New frm_AllInvoiceOfTheSevenDays
+                              list.Show()
+                              Dim grid = list.gvAllMasterInvoice
+                              grid.Sort(grid.Columns("Col_InvoiceNo"), System.ComponentModel.ListSortDirection.Ascending)
+                              shown = CInt(grid.Rows(0).Cells("Col_InvoiceNo").Value)
+                              grid.CurrentCell = grid.Rows(0).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+                              Screens.CallPrivate(list, "gvAllMasterInvoice_CellClick", grid, New DataGridViewCellEventArgs(0, 0))
+                              Screens.Press(list, "btn_SelectedRetInvoice")
+                              taken = list.SelectedInvoice
+                          End Using
+                      End Sub)
+        Assert.NotEqual(CInt(db.Scalar("SELECT MAX(Inv_No) FROM SlaveInv WHERE Item_Barcode = N'9484'")), shown)
+        Assert.Equal(shown, taken)
+    End Sub
+
     ' The sale's row of the return's invoice list, clicked and taken.
     Private Shared Sub PickSale(ByVal list As frm_AllInvoiceOfTheSevenDays, ByVal sale As Integer)
         Dim row = list.gvAllMasterInvoice.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(CType(r.DataBoundItem, DataRowView)("Invoice_No")) = sale)
