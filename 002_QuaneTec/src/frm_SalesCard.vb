@@ -103,6 +103,14 @@ Public Class frm_SalesCard
         txtCardRate.Clear()
     End Sub
     Private Sub frmٍSalesCard_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        ' The keyboard that Load started is closed with the form, however the form is closed.
+        If oskProcess IsNot Nothing Then
+            Try
+                oskProcess.Kill()
+            Catch ex As Exception
+            End Try
+            oskProcess.Close()
+        End If
         VisibleBtn(Me, Me.MdiParent)
     End Sub
     Private Sub Load_TreeSalesCard()
