@@ -61,6 +61,39 @@ Public Class QuaneTecFrontOfficeTests
         Assert.Equal(8.0, CDbl(db.Scalar("SELECT P_Current_Qnty FROM Products WHERE P_Barcode = N'9201'")))
     End Sub
 
+    ' During a store-wide sale an item without an offer of its own is tapped (at its second
+    ' price), then an item whose own offer sells one unit for 2: that item comes at 2.
+    <Fact>
+    Public Sub ItemsOwnOfferPricesItAfterASaleItem()
+        db.Scalar("INSERT INTO SubCategories (Sub_Cat_ID, Sub_Cat_ADesc, Sub_Cat_EDesc, Cat_No, IsVisible, IsCombo, CompID, BranchID) VALUES (97, N'Bakery', N'Bakery', 1, 1, 0, 1, 1)")
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_SubCat_No, P_Cat_No, P_Unit_No, P_Tax, P_Price1, P_Price2, P_Cost, P_Current_Qnty, P_IsActive, P_IsVisible, CompID, BranchID) VALUES (N'9701', N'9701', N'Bread', N'Bread', 97, 1, 1, 1, 4, 3, 1, 10, 1, 1, 1, 1)")
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_SubCat_No, P_Cat_No, P_Unit_No, P_Tax, P_Price1, P_Price2, P_Cost, P_Current_Qnty, P_IsActive, P_IsVisible, CompID, BranchID) VALUES (N'9702', N'9702', N'Bun', N'Bun', 97, 1, 1, 1, 5, 4.5, 1, 10, 1, 1, 1, 1)")
+        ' During a sale the item panel lays out its buttons by the items per line of the settings.
+        Dim perLine = modGame.NoOfItemsPerLine
+        modGame.NoOfItemsPerLine = 5
+        Try
+            ' The sale's one line is the bun's own offer.
+            db.Scalar("INSERT INTO Offer (Offer_Id, Offer_Name_A, Offer_Name_E, Offer_Period_M_Frome, Offer_Period_M_To, Effective, CompID, BranchID) VALUES (971, N'Sale', N'Sale', DATEADD(day, -1, GETDATE()), DATEADD(day, 1, GETDATE()), 0, 1, 1)")
+            db.Scalar("INSERT INTO OffersDetails (OfferNo, ItemNo, ActiveOfferPrice, ChoseItems, OfferQty, OfferPrice, CompID, BranchID) VALUES (971, N'9702', 1, 1, 1, 2, 1, 1)")
+            Screens.OnSta(Sub()
+                              Using frm As New frmFrontOffice
+                                  frm.dtCashier = UserData.SelectUserInformations_ByIDAndPassword(1, "1", 1, 1).Tables(0)
+                                  frm.Show()
+                                  CType(frm.groupItemPNL.Controls("97"), Button).PerformClick()
+                                  CType(frm.itemOfGroupPNL.Controls("btn9701"), Button).PerformClick()
+                                  CType(frm.itemOfGroupPNL.Controls("btn9702"), Button).PerformClick()
+                                  Dim price = Function(name As String) CDbl(frm.nformationOFOrdersGV.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("Col_Column1").Value) = name).Cells("Col_Column2").Value)
+                                  Assert.Equal(3.0, price("Bread"))
+                                  Assert.Equal(2.0, price("Bun"))
+                              End Using
+                          End Sub)
+        Finally
+            db.Scalar("DELETE FROM OffersDetails WHERE OfferNo = 971")
+            db.Scalar("DELETE FROM Offer WHERE Offer_Id = 971")
+            modGame.NoOfItemsPerLine = perLine
+        End Try
+    End Sub
+
     ' A new item (no stock, lowest stock 1) is scanned with quantity 1, its quantity cell clicked
     ' as the admin (who may give samples) and 2 typed, and paid in cash: the invoice, printed after
     ' the save as the point's settings say (the wizard's "print invoice now"), reaches the spool.
