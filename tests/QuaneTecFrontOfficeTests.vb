@@ -94,6 +94,40 @@ Public Class QuaneTecFrontOfficeTests
         End Try
     End Sub
 
+    ' Two items on three-for offers are scanned, the first one's line is clicked and "*5" typed:
+    ' that line takes 5 and the other line keeps its 1.
+    <Fact>
+    Public Sub QuantityTypedForALineLeavesTheOtherOfferLine()
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_SubCat_No, P_Cat_No, P_Unit_No, P_Tax, P_Price1, P_Cost, P_Current_Qnty, P_IsActive, P_IsVisible, CompID, BranchID) VALUES (N'9801', N'9801', N'Jam', N'Jam', 1, 1, 1, 1, 4, 1, 20, 1, 1, 1, 1)")
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_SubCat_No, P_Cat_No, P_Unit_No, P_Tax, P_Price1, P_Cost, P_Current_Qnty, P_IsActive, P_IsVisible, CompID, BranchID) VALUES (N'9802', N'9802', N'Honey', N'Honey', 1, 1, 1, 1, 6, 1, 20, 1, 1, 1, 1)")
+        Try
+            db.Scalar("INSERT INTO Offer (Offer_Id, Offer_Name_A, Offer_Name_E, Offer_Period_M_Frome, Offer_Period_M_To, Effective, CompID, BranchID) VALUES (981, N'Three for', N'Three for', DATEADD(day, -1, GETDATE()), DATEADD(day, 1, GETDATE()), 0, 1, 1)")
+            db.Scalar("INSERT INTO OffersDetails (OfferNo, ItemNo, ActiveOfferPrice, ChoseItems, OfferQty, OfferPrice, CompID, BranchID) VALUES (981, N'9801', 0, 1, 3, 10, 1, 1), (981, N'9802', 0, 1, 3, 15, 1, 1)")
+            Screens.OnSta(Sub()
+                              Using frm As New frmFrontOffice
+                                  frm.dtCashier = UserData.SelectUserInformations_ByIDAndPassword(1, "1", 1, 1).Tables(0)
+                                  frm.Show()
+                                  For Each code In {"9801", "9802"}
+                                      frm.tbBarCode.Text = code
+                                      frm.AddProductToGVByBarcode(False)
+                                  Next
+                                  Dim grid = frm.nformationOFOrdersGV
+                                  Dim jam = grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("Col_Column1").Value) = "Jam").Index
+                                  grid.CurrentCell = grid.Rows(jam).Cells("Col_Column1")
+                                  Screens.CallPrivate(frm, "nformationOFOrdersGV_CellMouseClick", grid, New DataGridViewCellMouseEventArgs(grid.Columns("Col_Column1").Index, jam, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
+                                  frm.tbBarCode.Text = "*5"
+                                  frm.AddProductToGVByBarcode(False)
+                                  Dim qty = Function(name As String) CDbl(grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("Col_Column1").Value) = name).Cells("Col_Qty").Value)
+                                  Assert.Equal(5.0, qty("Jam"))
+                                  Assert.Equal(1.0, qty("Honey"))
+                              End Using
+                          End Sub)
+        Finally
+            db.Scalar("DELETE FROM OffersDetails WHERE OfferNo = 981")
+            db.Scalar("DELETE FROM Offer WHERE Offer_Id = 981")
+        End Try
+    End Sub
+
     ' A new item (no stock, lowest stock 1) is scanned with quantity 1, its quantity cell clicked
     ' as the admin (who may give samples) and 2 typed, and paid in cash: the invoice, printed after
     ' the save as the point's settings say (the wizard's "print invoice now"), reaches the spool.
