@@ -135,9 +135,11 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
                 SelectedRowIndex = gvAllMasterInvoice.Rows.Count - 1
             End If
             If SelectedRowIndex > -1 AndAlso SelectedRowIndex < gvAllMasterInvoice.Rows.Count Then
-                ' The invoice is read from the grid's current row. SelectedRowIndex only decides
-                ' whether this reload runs.
-                dtSlaveInv = SalesReport_CustomerCarsMaker.dtGetSlaveInvInformationRpt(dtAllMasterInvoice.Rows(gvAllMasterInvoice.CurrentRow.Index).Item("Invoice_No"), CompanyIncludeTax, SalePriceType, dtAllMasterInvoice.Rows(gvAllMasterInvoice.CurrentRow.Index).Item("point_No").ToString(), cmdTax.SelectedValue, cmdProduct.SelectedValue, cbxAllInvoice.Checked, cmbGroupItem.SelectedValue)
+                ' The invoice is read from the grid's current row, mapped to its own table row
+                ' whatever order the grid shows. SelectedRowIndex only decides whether this reload
+                ' runs.
+                Dim currentInv As DataRow = CType(gvAllMasterInvoice.CurrentRow.DataBoundItem, DataRowView).Row
+                dtSlaveInv = SalesReport_CustomerCarsMaker.dtGetSlaveInvInformationRpt(currentInv.Item("Invoice_No"), CompanyIncludeTax, SalePriceType, currentInv.Item("point_No").ToString(), cmdTax.SelectedValue, cmdProduct.SelectedValue, cbxAllInvoice.Checked, cmbGroupItem.SelectedValue)
                 gvSlaveInvoice.DataSource = dtSlaveInv
 
                 Dim TotalNumberPayment As Double = 0
@@ -148,9 +150,9 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
                         TotalNumberPayment += dtSlaveInv.Rows(g).Item("TotalPrice")
                     Else
                         If InterfaceLanguage = InterfaceArabic Then
-                            ShowMessageFunction(" بيانات غير صحيحة في الفاتورة رقم" & Environment.NewLine & " " & dtAllMasterInvoice.Rows(gvAllMasterInvoice.CurrentRow.Index).Item("Invoice_No"))
+                            ShowMessageFunction(" بيانات غير صحيحة في الفاتورة رقم" & Environment.NewLine & " " & currentInv.Item("Invoice_No"))
                         Else
-                            ShowMessageFunction(" Incorrect Information In Invoice Number" & Environment.NewLine & " " & dtAllMasterInvoice.Rows(gvAllMasterInvoice.CurrentRow.Index).Item("Invoice_No"))
+                            ShowMessageFunction(" Incorrect Information In Invoice Number" & Environment.NewLine & " " & currentInv.Item("Invoice_No"))
                         End If
                     End If
                 Next
@@ -161,9 +163,9 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
                 txtTotalPriceForSelectedInoice.Text = txtTotalPriceForSelectedInoice.Text.Substring(0, txtTotalPriceForSelectedInoice.Text.Length - 1)
                 SelectedItemIndexInGVSlave = 0
                 lblTotalNumberOfItemOfInvoice.Text = dtSlaveInv.Rows.Count
-                SlaveInv_No = dtAllMasterInvoice.Rows(gvAllMasterInvoice.CurrentRow.Index).Item("Invoice_No")
-                SlaveInv_DateTimeOfSell = dtAllMasterInvoice.Rows(gvAllMasterInvoice.CurrentRow.Index).Item("Sell_Date") & " " &
-                                          dtAllMasterInvoice.Rows(gvAllMasterInvoice.CurrentRow.Index).Item("Sell_Time")
+                SlaveInv_No = currentInv.Item("Invoice_No")
+                SlaveInv_DateTimeOfSell = currentInv.Item("Sell_Date") & " " &
+                                          currentInv.Item("Sell_Time")
             End If
         End If
     End Sub
