@@ -118,6 +118,8 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
 
                 End Try
 
+                mtbStartTime.Text = StartTime
+                mtbEndTime.Text = EndTime
                 Try
                     Dim dt As DataTable = UserInOut.GetFirstUserIn(dtpStartDate.Value, dtUserInOut.Rows(0)("EndShift").ToString).Tables(0)
                     If dt.Rows.Count > 0 Then
