@@ -104,20 +104,22 @@ Partial Public Class frm_salesreportmaker
             Else
                 ' Compares "HH:mm:ss" strings, which order correctly because they are zero-padded
                 ' 24-hour times. With StartTime "06:00", a clock time up to 06:00:59 still belongs
-                ' to the previous business day, so the start dates go back one day.
+                ' to the previous business day, so each start date is set to the day before its end
+                ' date; otherwise each end date is set to the day after its start date. Another
+                ' uncheck gives the same dates.
                 If Date.Now.ToString("HH:mm:ss") > "00:00:00" And Date.Now.ToString("HH:mm:ss") < StartTime + ":59" Then
-                    dtpStartDate.Value = DateAdd(DateInterval.Day, -1, dtpStartDate.Value)
-                    dtpStartDateWS.Value = DateAdd(DateInterval.Day, -1, dtpStartDateWS.Value)
-                    dtpStartStaffMeals.Value = DateAdd(DateInterval.Day, -1, dtpStartStaffMeals.Value)
-                    DatStartDateReturnProduct.Value = DateAdd(DateInterval.Day, -1, DatStartDateReturnProduct.Value)
+                    dtpStartDate.Value = DateAdd(DateInterval.Day, -1, dtpEndDate.Value)
+                    dtpStartDateWS.Value = DateAdd(DateInterval.Day, -1, dtpEndDateWS.Value)
+                    dtpStartStaffMeals.Value = DateAdd(DateInterval.Day, -1, dtpEndStaffMeals.Value)
+                    DatStartDateReturnProduct.Value = DateAdd(DateInterval.Day, -1, DatEndDateReturnProduct.Value)
                     ' DateStart2 is set from DateEnd1, and in the other branch DateEnd1 is set
                     ' from DateStart2, so the pair stays one day apart.
                     DateStart2.Value = DateAdd(DateInterval.Day, -1, DateEnd1.Value)
                 ElseIf StartTime <> "00:00" Then
-                    dtpEndDate.Value = DateAdd(DateInterval.Day, 1, dtpEndDate.Value)
-                    dtpEndDateWS.Value = DateAdd(DateInterval.Day, 1, dtpEndDateWS.Value)
-                    dtpEndStaffMeals.Value = DateAdd(DateInterval.Day, 1, dtpEndStaffMeals.Value)
-                    DatEndDateReturnProduct.Value = DateAdd(DateInterval.Day, 1, DatEndDateReturnProduct.Value)
+                    dtpEndDate.Value = DateAdd(DateInterval.Day, 1, dtpStartDate.Value)
+                    dtpEndDateWS.Value = DateAdd(DateInterval.Day, 1, dtpStartDateWS.Value)
+                    dtpEndStaffMeals.Value = DateAdd(DateInterval.Day, 1, dtpStartStaffMeals.Value)
+                    DatEndDateReturnProduct.Value = DateAdd(DateInterval.Day, 1, DatStartDateReturnProduct.Value)
                     DateEnd1.Value = DateAdd(DateInterval.Day, 1, DateStart2.Value)
                 End If
                 mtbStartTime.Text = StartTime
