@@ -377,8 +377,9 @@ Public Class frm_UserCashDawaer
 
     ''' <summary>
     ''' Checking the box recalculates the shift window. Unchecking it restores the default hours and
-    ''' applies the same one-day shift as Load. That shift works from the current picker values, so
-    ''' each uncheck moves the dates again.
+    ''' applies the one-day rule of Load: before the start time the start date is set to the day
+    ''' before the end date, otherwise the end date to the day after the start date, so another
+    ''' uncheck gives the same dates.
     ''' </summary>
     Private Sub chkByShift_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CB_ByShift.CheckStateChanged
 
@@ -454,10 +455,10 @@ Public Class frm_UserCashDawaer
             ' This is the same midnight rule as in Load: before the end of the StartTime minute,
             ' the day belongs to yesterday's business day.
             If DateTime.Now.ToString("HH:mm:ss") > "00:00:00" And DateTime.Now.ToString("HH:mm:ss") < StartTime & ":59" Then
-                Me.dtpStartDate.Value = DateAdd(DateInterval.Day, -1, Me.dtpStartDate.Value)
+                Me.dtpStartDate.Value = DateAdd(DateInterval.Day, -1, Me.dtpEndDate.Value)
             Else
                 If StartTime <> "00:00" Then
-                    Me.dtpEndDate.Value = DateAdd(DateInterval.Day, 1, Me.dtpEndDate.Value)
+                    Me.dtpEndDate.Value = DateAdd(DateInterval.Day, 1, Me.dtpStartDate.Value)
                 End If
             End If
             Me.mtbStartTime.Text = StartTime
