@@ -337,12 +337,13 @@ Partial Public Class frm_salesreportmaker
             SlaveInv_DateTimeOfSell = dtMasterinvoiceBranches.Rows(0)("Sell_Date") & " " & dtMasterinvoiceBranches.Rows(0)("Sell_Time")
 
             Dim dtDiffer As DataTable
-            ' If the price-difference query throws, the method leaves here, so lblValueDiff,
-            ' lblCashTotal and tbInvoiceID keep their previous values.
+            ' If the price-difference query throws, the error is shown and no difference rows are
+            ' summed, so lblValueDiff, lblCashTotal and tbInvoiceID are still refreshed.
             Try
                 dtDiffer = POSBuissnes.SalesReportMaker.dtGetDifferPrice()
             Catch ex As Exception
-                Exit Sub
+                ShowMessageFunction(ex.Message)
+                dtDiffer = New DataTable
             End Try
             Dim differSum As Double = 0
 
