@@ -206,12 +206,13 @@ Partial Public Class frm_salesreportmaker
             '1******************** get transfered cost
 
             Dim dtTransfered As DataTable
-            ' If this call throws, the method stops here, and delivery, mixed payment, cash total
-            ' and card returns are not updated for this run.
+            ' If this call throws, the error is shown and no difference rows are summed, so
+            ' delivery, mixed payment, cash total and card returns are still updated.
             Try
                 dtTransfered = SalesReportMaker.dtGetDifferPrice()
             Catch ex As Exception
-                Exit Sub
+                ShowMessageFunction(ex.Message)
+                dtTransfered = New DataTable
             End Try
             Dim SumTransferedCost As Double = 0
 
