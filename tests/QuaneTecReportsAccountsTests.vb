@@ -58,6 +58,32 @@ Public Class QuaneTecReportsAccountsTests
         Assert.Matches("\n  3002 \|.*\| Tea30 \|", printed)
     End Sub
 
+    ' A business day that starts at 06:00 runs over two dates; checking By Shift and unchecking it
+    ' again, twice, keeps the report to those two dates.
+    <Fact>
+    Public Sub ByShiftCheckedAndUncheckedTwiceKeepsOneBusinessDay()
+        Dim saved = {modGame.StartTime, modGame.EndTime}
+        modGame.StartTime = "06:00"
+        modGame.EndTime = "05:59"
+        Dim days As Integer
+        Try
+            Screens.OnSta(Sub()
+                              Using frm As New frm_salesreportmaker
+                                  frm.Show()
+                                  For i = 1 To 2
+                                      frm.CB_ByShift.CheckState = CheckState.Checked
+                                      frm.CB_ByShift.CheckState = CheckState.Unchecked
+                                  Next
+                                  days = (frm.dtpEndDate.Value.Date - frm.dtpStartDate.Value.Date).Days
+                              End Using
+                          End Sub)
+        Finally
+            modGame.StartTime = saved(0)
+            modGame.EndTime = saved(1)
+        End Try
+        Assert.Equal(1, days)
+    End Sub
+
     ' The maintenance button gives each invoice the total of its own lines.
     <Fact>
     Public Sub PaidValuesAreRecalculatedPerInvoice()
