@@ -246,18 +246,20 @@ Partial Public Class frm_salesreportmaker
                     PrintCrystalReport.CustCard = ""
                 End If
             End If
+            ' The current grid row is mapped to its own table row, whatever order the grid shows.
+            Dim currentInv As DataRow = CType(gvAllMasterInvoice.CurrentRow.DataBoundItem, DataRowView).Row
             ' If both boxes are checked, CB_A4Sal wins.
             If CB_A4Sal.Checked Then
-                PrintCrystalReport.PrintDetailsOfInvoiceByInvoiceIDA4(gvAllMasterInvoice.CurrentRow.Cells("Col_SellInvNo").Value, True, "", dtAllMasterInvoice.Rows(gvAllMasterInvoice.CurrentRow.Index)("point_No"), CompanyIncludeTax, compID, LocalBranchNo, False, False)
+                PrintCrystalReport.PrintDetailsOfInvoiceByInvoiceIDA4(gvAllMasterInvoice.CurrentRow.Cells("Col_SellInvNo").Value, True, "", currentInv("point_No"), CompanyIncludeTax, compID, LocalBranchNo, False, False)
             ElseIf CB_InvPrintCustomizedA4.Checked Then
                 ' The customized A4 path reads the Col_InvoiceNo cell and PosNo instead of
                 ' Col_SellInvNo and the row's point_No. Its last argument True selects the
                 ' customized layout.
                 PrintCrystalReport.PrintDetailsOfInvoiceByInvoiceIDA4(gvAllMasterInvoice.CurrentRow.Cells("Col_InvoiceNo").Value, True, "", PosNo, CompanyIncludeTax, compID, LocalBranchNo, False, True)
             Else
-                ' The receipt layout takes the invoice number from SlaveInv_No but the point
-                ' number from the current row.
-                PrintCrystalReport.PrintDetailsOfTheLastInvoiceBySetting(dtAllMasterInvoice.Rows(gvAllMasterInvoice.CurrentRow.Index)("point_No"), False, SlaveInv_No, False, CompanyIncludeTax)
+                ' The receipt layout takes the invoice number and the point number from the
+                ' current row.
+                PrintCrystalReport.PrintDetailsOfTheLastInvoiceBySetting(currentInv("point_No"), False, currentInv("Invoice_No"), False, CompanyIncludeTax)
             End If
         End If
 
@@ -445,11 +447,11 @@ Partial Public Class frm_salesreportmaker
                 If SelectedRowIndex > -1 Then
 
                     If SelectedRowIndex < gvAllMasterInvoice.Rows.Count Then
-                        ' Master rows are read from dtAllMasterInvoice by the grid's
-                        ' CurrentRow.Index. This holds only while the grid lists the table rows in
-                        ' their original order. SelectedRowIndex only gates the reload; the data
-                        ' always comes from CurrentRow.
-                        dtSlaveInv = SalesReportMaker.dtGetSlaveInvInformationRpt(dtAllMasterInvoice.Rows(gvAllMasterInvoice.CurrentRow.Index)("Invoice_No"), False, SalePriceType, dtAllMasterInvoice.Rows(gvAllMasterInvoice.CurrentRow.Index)("point_No").ToString, cmdTax.SelectedValue, cmdProduct.SelectedValue, CB_AllInvoice.Checked, cmbGroupItem.SelectedValue)
+                        ' The master row is the grid's current row, mapped to its own table row
+                        ' whatever order the grid shows. SelectedRowIndex only gates the reload;
+                        ' the data always comes from CurrentRow.
+                        Dim currentInv As DataRow = CType(gvAllMasterInvoice.CurrentRow.DataBoundItem, DataRowView).Row
+                        dtSlaveInv = SalesReportMaker.dtGetSlaveInvInformationRpt(currentInv("Invoice_No"), False, SalePriceType, currentInv("point_No").ToString, cmdTax.SelectedValue, cmdProduct.SelectedValue, CB_AllInvoice.Checked, cmbGroupItem.SelectedValue)
 
                         gvSlaveInvoice.DataSource = dtSlaveInv
                         TotalAllInvoice = 0
@@ -460,7 +462,7 @@ Partial Public Class frm_salesreportmaker
 
                                 TotalAllInvoice += dtSlaveInv.Rows(i)("TotalPrice")
                             Else
-                                Dim msg As New frm_Msg(ChangeMessages("IncorrectInformationInInvoiceNumber") & Environment.NewLine & " " & dtAllMasterInvoice.Rows(gvAllMasterInvoice.CurrentRow.Index)("Invoice_No"), False, 0)
+                                Dim msg As New frm_Msg(ChangeMessages("IncorrectInformationInInvoiceNumber") & Environment.NewLine & " " & currentInv("Invoice_No"), False, 0)
                                 msg.ShowDialog()
                             End If
                         Next
@@ -472,13 +474,9 @@ Partial Public Class frm_salesreportmaker
                         txtTotalPriceForSelectedInoice.Text = txtTotalPriceForSelectedInoice.Text.Substring(0, txtTotalPriceForSelectedInoice.Text.Length - 1)
                         SelectedItemIndexInGVSlave = 0
                         lblTotalNumberOfItemOfInvoice.Text = dtSlaveInv.Rows.Count()
-                        ' SlaveInv_No is assigned only here in this form, and the receipt branch
-                        ' of btnPrintSelectedInvoice_Click prints that number. The receipt
-                        ' therefore follows the invoice last loaded by keyboard, not necessarily
-                        ' the current row.
-                        SlaveInv_No = dtAllMasterInvoice.Rows(gvAllMasterInvoice.CurrentRow.Index)("Invoice_No")
-                        SlaveInv_DateTimeOfSell = dtAllMasterInvoice.Rows(gvAllMasterInvoice.CurrentRow.Index)("Sell_Date") & " " & dtAllMasterInvoice.Rows(gvAllMasterInvoice.CurrentRow.Index)("Sell_Time")
-                        ShowSign(dtAllMasterInvoice.Rows(gvAllMasterInvoice.CurrentRow.Index)("Invoice_No"), dtAllMasterInvoice.Rows(gvAllMasterInvoice.CurrentRow.Index)("payment_type_No"))
+                        SlaveInv_No = currentInv("Invoice_No")
+                        SlaveInv_DateTimeOfSell = currentInv("Sell_Date") & " " & currentInv("Sell_Time")
+                        ShowSign(currentInv("Invoice_No"), currentInv("payment_type_No"))
 
                     End If
                 End If
