@@ -318,8 +318,10 @@ Partial Public Class frm_salesreportmaker
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         If gvAllMasterInvoice.Rows.Count > 0 Then
-            SlaveInv_No = dtAllMasterInvoice.Rows(gvAllMasterInvoice.CurrentRow.Index)("Invoice_No")
-            PosNo = dtAllMasterInvoice.Rows(gvAllMasterInvoice.CurrentRow.Index)("point_No")
+            ' The current grid row is mapped to its own table row, whatever order the grid shows.
+            Dim currentInv As DataRow = CType(gvAllMasterInvoice.CurrentRow.DataBoundItem, DataRowView).Row
+            SlaveInv_No = currentInv("Invoice_No")
+            PosNo = currentInv("point_No")
             PrintCrystalReport.PrintDetailsOfInvoiceByInvoiceID_FromRestMain(SlaveInv_No, PosNo, CompanyIncludeTax)
 
             'Update print Invoice
