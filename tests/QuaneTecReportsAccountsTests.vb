@@ -58,6 +58,27 @@ Public Class QuaneTecReportsAccountsTests
         Assert.Matches("\n  3002 \|.*\| Tea30 \|", printed)
     End Sub
 
+    ' With the invoices sorted by number the other way round, the invoice receipt button prints the
+    ' invoice of the grid's current row.
+    <Fact>
+    Public Sub InvoiceReceiptButtonPrintsTheChosenInvoiceOfASortedGrid()
+        Dim folder = NewSpool()
+        Dim chosen As Integer
+        Screens.OnSta(Sub()
+                          Using frm As New frm_salesreportmaker
+                              frm.Show()
+                              Dim rows = frm.gvAllMasterInvoice.Rows
+                              Dim up = CInt(rows(0).Cells("Col_SellInvNo").Value) < CInt(rows(rows.Count - 1).Cells("Col_SellInvNo").Value)
+                              frm.gvAllMasterInvoice.Sort(frm.Col_SellInvNo, If(up, ComponentModel.ListSortDirection.Descending, ComponentModel.ListSortDirection.Ascending))
+                              chosen = CInt(rows(0).Cells("Col_SellInvNo").Value)
+                              frm.gvAllMasterInvoice.CurrentCell = rows(0).Cells("Col_SellInvNo")
+                              frm.Button2.PerformClick()
+                          End Using
+                      End Sub)
+        Dim printed = File.ReadAllText(Directory.GetFiles(folder).Single())
+        Assert.Matches("\n  " & chosen & " \|", printed)
+    End Sub
+
     ' A business day that starts at 06:00 runs over two dates; checking By Shift and unchecking it
     ' again, twice, keeps the report to those two dates.
     <Fact>
