@@ -154,18 +154,19 @@ Public Class Frm_AllInvoiceOfTheCurrentDay
     Private Sub gvAllMasterInvoice_CellClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles gvAllMasterInvoice.CellClick
         Try
             If e.RowIndex <> -1 Then
-                ' The grid row index is used as the DataTable row index, so grid rows and table
-                ' rows must stay in the same order.
-                SlaveInv_No = dtAllMasterInvoice.Rows(e.RowIndex)("Invoice_No")
-                PosNo = dtAllMasterInvoice.Rows(e.RowIndex)("point_No")
-                Dim CustPhone As String = dtAllMasterInvoice.Rows(e.RowIndex)("Cust_Phone")
+                ' The clicked grid row is mapped to its own table row, whatever order the grid
+                ' shows.
+                Dim clickedInv As DataRow = CType(gvAllMasterInvoice.Rows(e.RowIndex).DataBoundItem, DataRowView).Row
+                SlaveInv_No = clickedInv("Invoice_No")
+                PosNo = clickedInv("point_No")
+                Dim CustPhone As String = clickedInv("Cust_Phone")
                 CustPhone = IIf(Not IsDBNull(CustPhone), CustPhone, "")
 
                 ' A phone value of "0" marks the row as a held order. Its invoice number becomes
                 ' the hold number used by the proforma button.
                 If CustPhone = "0" Then
-                    _holdNo = dtAllMasterInvoice.Rows(e.RowIndex)("Invoice_No")
-                    _CustId = dtAllMasterInvoice.Rows(e.RowIndex)("Cust_ID")
+                    _holdNo = clickedInv("Invoice_No")
+                    _CustId = clickedInv("Cust_ID")
                     btn_PrintProfoma.Visible = True
                 Else
                     btn_PrintProfoma.Visible = False
@@ -215,9 +216,11 @@ Public Class Frm_AllInvoiceOfTheCurrentDay
                     If SelectedRowIndex > -1 Then
                         If SelectedRowIndex < gvAllMasterInvoice.Rows.Count Then
                             ' KeyUp fires after the grid has moved, so the invoice is read from
-                            ' CurrentRow rather than from SelectedRowIndex.
-                            SlaveInv_No = dtAllMasterInvoice.Rows(gvAllMasterInvoice.CurrentRow.Index)("Invoice_No")
-                            PosNo = dtAllMasterInvoice.Rows(gvAllMasterInvoice.CurrentRow.Index)("point_No")
+                            ' CurrentRow rather than from SelectedRowIndex, mapped to its own table
+                            ' row whatever order the grid shows.
+                            Dim currentInv As DataRow = CType(gvAllMasterInvoice.CurrentRow.DataBoundItem, DataRowView).Row
+                            SlaveInv_No = currentInv("Invoice_No")
+                            PosNo = currentInv("point_No")
                         End If
                     End If
                 End If
