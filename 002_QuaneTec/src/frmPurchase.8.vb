@@ -267,10 +267,9 @@ Partial Public Class frmPurchase
     ''' use as the discount base.
     ''' </summary>
     Public Sub FindTotalPriceItemOfNonComboForTheDiscount()
+        ' With no rows the total is reset to 0.
+        dTotalPriceItemOfNonCombo = 0
         If dtsAllTable.Tables(0).Rows.Count > 0 Then
-            ' The total is reset only when the table has rows, so an empty invoice leaves
-            ' dTotalPriceItemOfNonCombo at its earlier value.
-            dTotalPriceItemOfNonCombo = 0
 
             For i = 0 To dtsAllTable.Tables(0).Rows.Count - 1
                 If Not dtsAllTable.Tables(0).Rows.Item(i)("ItemName").ToString.StartsWith("*C") AndAlso Not dtsAllTable.Tables(0).Rows.Item(i)("ItemName").ToString.StartsWith("D*") Then
