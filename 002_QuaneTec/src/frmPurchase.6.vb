@@ -4,6 +4,9 @@ Partial Public Class frmPurchase
     Inherits System.Windows.Forms.Form
 
 #Region "DynamicButtonGroup dynamic"
+    Private prevGroupButton As Button
+    Private prevGroupFont As System.Drawing.Font
+    Private prevGroupBackColor As Color
     Private Sub DynamicButtonGroup_Click(ByVal sender As Object, ByVal e As EventArgs)
         Dim btn1 As New Button
         btn1 = sender
@@ -14,7 +17,12 @@ Partial Public Class frmPurchase
                 If ctrl.Name <> ButtonGroupID Then
                     DirectCast(ctrl, Button).FlatStyle = FlatStyle.Popup
                     DirectCast(ctrl, Button).TextAlign = ContentAlignment.BottomCenter
-
+                    ' A previously clicked group gets back the font and back colour it had before.
+                    If ctrl Is prevGroupButton Then
+                        ctrl.Font = prevGroupFont
+                        ctrl.BackColor = prevGroupBackColor
+                        prevGroupButton = Nothing
+                    End If
                 Else
                     DirectCast(ctrl, Button).TextAlign = ContentAlignment.MiddleCenter
                     DirectCast(ctrl, Button).FlatStyle = FlatStyle.Flat
@@ -22,6 +30,11 @@ Partial Public Class frmPurchase
             End If
 
         Next
+        If btn1 IsNot prevGroupButton Then
+            prevGroupButton = btn1
+            prevGroupFont = btn1.Font
+            prevGroupBackColor = btn1.BackColor
+        End If
         btn1.Font = New System.Drawing.Font("Aharoni", 9.0!, System.Drawing.FontStyle.Bold, GraphicsUnit.Point, CType(0, Byte))
         ' Setting 67 is converted to an ARGB integer for the selected group button's colour.
         btn1.BackColor = Color.FromArgb(arrSetting(67).ToString())
@@ -66,8 +79,8 @@ Partial Public Class frmPurchase
 
             Next
             ' A password is needed once any item has been printed or a reservation is attached.
-            ' When a reservation is attached but nothing was printed, this block and the
-            ' confirmation below both run.
+            ' When a reservation is attached but nothing was printed, the confirmation below runs
+            ' only after the right password has released the reservation.
             If bIsThereNewItemCompletely = False OrElse nR_ID <> -1 Then
 
                 Using frmP As New frm_Password(False)
@@ -150,7 +163,8 @@ Partial Public Class frmPurchase
 
                             ReservationTables.Update_ReservationTableData(nR_ID, 0, False, "", "")
 
-                            dtReservationTableInformation.Dispose()
+                            ' The table is read only above, for a selected table.
+                            If dtReservationTableInformation IsNot Nothing Then dtReservationTableInformation.Dispose()
 
                         End If
                         MoneyRequired()
@@ -180,7 +194,7 @@ Partial Public Class frmPurchase
             End If
 
 
-            If (bIsThereNewItemCompletely = True) Then
+            If (bIsThereNewItemCompletely = True AndAlso nR_ID = -1) Then
 
                 If MessageBox.Show(IIf(InterfaceLanguage = InterfaceEnglish, "Are you sure you want to delete all items?", "هل انت متاكد من حذف جميع المواد المدرجة ؟"), IIf(InterfaceLanguage = InterfaceEnglish, "Purchases Invoice", "فاتورة المبيعات"), MessageBoxButtons.OKCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.OK Then
 
