@@ -107,17 +107,17 @@ Public Class Frm_BatchNoSearch
     Private Sub gvMassIntegration_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles gvMassIntegration.CellClick
         ' Header clicks give RowIndex -1, and there is no data row to read.
         If e.RowIndex < 0 Then Exit Sub
-        Inv_No = dtBatchNo.Rows(gvMassIntegration.CurrentRow.Index()).Item("Invoice_No")
-        Reference_Id = dtBatchNo.Rows(gvMassIntegration.CurrentRow.Index()).Item("Reference_Id")
-        Inv_No = dtBatchNo.Rows(gvMassIntegration.CurrentRow.Index()).Item("Invoice_No")
-        Inv_NoIntegration = dtBatchNo.Rows(gvMassIntegration.CurrentRow.Index()).Item("Inv_NoIntegration")
-        ShowSign(dtBatchNo.Rows(e.RowIndex).Item("Invoice_No"))
+        Inv_No = CType(gvMassIntegration.CurrentRow.DataBoundItem, DataRowView).Row.Item("Invoice_No")
+        Reference_Id = CType(gvMassIntegration.CurrentRow.DataBoundItem, DataRowView).Row.Item("Reference_Id")
+        Inv_No = CType(gvMassIntegration.CurrentRow.DataBoundItem, DataRowView).Row.Item("Invoice_No")
+        Inv_NoIntegration = CType(gvMassIntegration.CurrentRow.DataBoundItem, DataRowView).Row.Item("Inv_NoIntegration")
+        ShowSign(CType(gvMassIntegration.Rows(e.RowIndex).DataBoundItem, DataRowView).Row.Item("Invoice_No"))
     End Sub
 
     Private Sub gvMassIntegration_KeyUp(sender As Object, e As KeyEventArgs) Handles gvMassIntegration.KeyUp
         ' Arrow keys move the selection without a click, so the signature is refreshed here.
         If dtBatchNo Is Nothing OrElse gvMassIntegration.CurrentRow Is Nothing Then Exit Sub
-        ShowSign(dtBatchNo.Rows(gvMassIntegration.CurrentRow.Index()).Item("Invoice_No"))
+        ShowSign(CType(gvMassIntegration.CurrentRow.DataBoundItem, DataRowView).Row.Item("Invoice_No"))
     End Sub
 
     Private Sub txtBatchNo_KeyDown(sender As Object, e As KeyEventArgs) Handles txtBatchNo.KeyDown
@@ -126,10 +126,10 @@ Public Class Frm_BatchNoSearch
     End Sub
 
     Private Sub gvMassIntegration_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles gvMassIntegration.CellDoubleClick
-        Inv_No = dtBatchNo.Rows(gvMassIntegration.CurrentRow.Index()).Item("Invoice_No")
-        Reference_Id = dtBatchNo.Rows(gvMassIntegration.CurrentRow.Index()).Item("Reference_Id")
-        Inv_No = dtBatchNo.Rows(gvMassIntegration.CurrentRow.Index()).Item("Invoice_No")
-        Inv_NoIntegration = dtBatchNo.Rows(gvMassIntegration.CurrentRow.Index()).Item("Inv_NoIntegration")
+        Inv_No = CType(gvMassIntegration.CurrentRow.DataBoundItem, DataRowView).Row.Item("Invoice_No")
+        Reference_Id = CType(gvMassIntegration.CurrentRow.DataBoundItem, DataRowView).Row.Item("Reference_Id")
+        Inv_No = CType(gvMassIntegration.CurrentRow.DataBoundItem, DataRowView).Row.Item("Invoice_No")
+        Inv_NoIntegration = CType(gvMassIntegration.CurrentRow.DataBoundItem, DataRowView).Row.Item("Inv_NoIntegration")
         ' Must be set before Close so FormClosed keeps the chosen Inv_No instead of zeroing it.
         ' Close, not Dispose, ends the dialog: Mono leaves the owner disabled after a Dispose
         ' inside ShowDialog. The caller disposes it.
