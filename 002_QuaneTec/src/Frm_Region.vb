@@ -440,9 +440,9 @@ Public Class Frm_Region
     End Function
 
     Private Sub txt_ArName_GotFocus(sender As Object, e As EventArgs) Handles txt_ArName.GotFocus
-        ' Needs at least two installed input languages; the order of InstalledInputLanguages
-        ' decides which one each name box switches to.
-        InputLanguage.CurrentInputLanguage = (InputLanguage.InstalledInputLanguages(1))
+        ' Index 1 is taken only when at least two input languages are installed; the order of
+        ' InstalledInputLanguages decides which one each name box switches to.
+        If InputLanguage.InstalledInputLanguages.Count > 1 Then InputLanguage.CurrentInputLanguage = (InputLanguage.InstalledInputLanguages(1))
 
     End Sub
 
