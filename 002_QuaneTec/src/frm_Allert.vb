@@ -274,9 +274,9 @@ Public Class frm_Allert
 
 
     Private Sub txtCatADesc_GotFocus(sender As Object, e As EventArgs) Handles txt_ADesc.GotFocus
-        ' Index 1 is used for the Arabic box and 0 for the English box. This needs at least two
-        ' installed input languages, or indexing throws.
-        InputLanguage.CurrentInputLanguage = InputLanguage.InstalledInputLanguages(1)
+        ' Index 1 is used for the Arabic box, when at least two input languages are installed,
+        ' and 0 for the English box.
+        If InputLanguage.InstalledInputLanguages.Count > 1 Then InputLanguage.CurrentInputLanguage = InputLanguage.InstalledInputLanguages(1)
     End Sub
     Private Sub txtCatEDesc_GotFocus(sender As Object, e As EventArgs) Handles txt_EDesc.GotFocus
         InputLanguage.CurrentInputLanguage = InputLanguage.InstalledInputLanguages(0)
