@@ -14,8 +14,14 @@ Partial Public Class frm_BackUpDB
 
     Private Sub frmBackUpDB_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         ChangeToolStripLanguage(ToolStrip1)
-        server(".")
-        server(".\sqlexpress")
+        Try
+            server(".")
+        Catch ex As SqlException
+        End Try
+        Try
+            server(".\sqlexpress")
+        Catch ex As SqlException
+        End Try
         If bSysIsAutoRepair Then
             Me.StartPosition = FormStartPosition.Manual
             Me.Location = New Point(Me.Location.X, 0)
@@ -24,22 +30,24 @@ Partial Public Class frm_BackUpDB
     End Sub
 
     Sub server(ByVal str As String)
-        con = New SqlConnection("Data Source=" & str & ";Database=Master;integrated security=SSPI;")
-        con.Open()
-        cmd = New SqlCommand("select *  from sysservers  where srvproduct='SQL Server'", con)
-        dread = cmd.ExecuteReader
-        Do While dread.Read
-            ' Column 2 of sysservers is the server name.
-            cmbserver.Items.Add(dread.Item(2))
-        Loop
+        Using srvCon As New SqlConnection("Data Source=" & str & ";Database=Master;integrated security=SSPI;")
+            srvCon.Open()
+            cmd = New SqlCommand("select *  from sysservers  where srvproduct='SQL Server'", srvCon)
+            dread = cmd.ExecuteReader
+            Do While dread.Read
+                ' Column 2 of sysservers is the server name.
+                cmbserver.Items.Add(dread.Item(2))
+            Loop
 
-        dread.Close()
+            dread.Close()
+        End Using
         ' Setting index 0 raises SelectedIndexChanged, which fills the database list; an empty
         ' result throws here.
         cmbserver.SelectedIndex = 0
     End Sub
 
     Sub connection()
+        If con IsNot Nothing Then con.Dispose()
         con = New SqlConnection("Data Source=" & Trim(cmbserver.Text) & ";Database=Master;integrated security=SSPI;")
         con.Open()
         cmbdatabase.Items.Clear()
@@ -54,11 +62,15 @@ Partial Public Class frm_BackUpDB
     End Sub
 
     Sub query(ByVal que As String)
-        ' Any error from the command is skipped, so the caller gets no sign that the backup
-        ' failed.
-        On Error Resume Next
-        cmd = New SqlCommand(que, con)
-        cmd.ExecuteNonQuery()
+        ' Any error from the command is shown to the user, so a failed backup is not taken
+        ' for a finished one.
+        Try
+            cmd = New SqlCommand(que, con)
+            cmd.ExecuteNonQuery()
+        Catch ex As Exception
+            Dim frm As New frm_Msg(ex.Message, False, 0)
+            frm.ShowDialog()
+        End Try
 
     End Sub
 
