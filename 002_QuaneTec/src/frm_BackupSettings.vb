@@ -83,8 +83,8 @@ Public Class frm_BackupSettings
 
         Dim dirPath As String = Path.GetDirectoryName(txtBackupPath.Text.Trim())
 
-        If (Not File.Exists(dirPath + "mass.txt")) Then
-            File.Create(dirPath + "mass.txt")
+        If (Not File.Exists(Path.Combine(dirPath, "mass.txt"))) Then
+            File.Create(Path.Combine(dirPath, "mass.txt")).Dispose()
         End If
 
     End Sub
