@@ -96,11 +96,13 @@ Public Class frm_BeginCash
     Private Sub DateTomoro_CheckedChanged(sender As Object, e As EventArgs) Handles RB_DateTomorow.CheckedChanged
         ' This label text is the date sent to every lookup and save.
         lbl_Date2.Text = Now.Date().AddDays(1).Date.ToShortDateString
+        cmdPoints_SelectionChangeCommitted(sender, e)
 
     End Sub
 
     Private Sub DateNow_CheckedChanged(sender As Object, e As EventArgs) Handles RB_DateNow.CheckedChanged
         lbl_Date2.Text = Now.Date().Date.ToShortDateString
+        cmdPoints_SelectionChangeCommitted(sender, e)
 
     End Sub
 
