@@ -100,9 +100,11 @@ Public Class frm_BilliardsTable
             ' The grid cell is looked up by column Name "R_ID", not by DataPropertyName, so
             ' renaming that designer column breaks this lookup and the ones in DeleteRecord and
             ' btnUpdate_Click.
-            Dim ofrm As New Frm_AddBilliardsTables("View", dgvDetails.Item("R_ID", i).Value.ToString)
-            ofrm.MdiParent = Me.MdiParent
-            ofrm.Show()
+            If i < dgvDetails.Rows.Count Then
+                Dim ofrm As New Frm_AddBilliardsTables("View", dgvDetails.Item("R_ID", i).Value.ToString)
+                ofrm.MdiParent = Me.MdiParent
+                ofrm.Show()
+            End If
         End If
         ' Show does not wait for the opened form, so this reload runs before any edit is saved;
         ' later changes are picked up in the Activated handler.
@@ -122,6 +124,7 @@ Public Class frm_BilliardsTable
                     Exit For
                 End If
             Next
+            If i = dgvDetails.Rows.Count Then Exit Sub
             dtCheck = POSBuissnes.clsBilliardsTables.Check_TableIfUsedByID(dgvDetails.Item("R_ID", i).Value.ToString)
             ' Any returned row means the table is in use, so deletion is refused before the user
             ' is even asked to confirm.
@@ -144,13 +147,8 @@ Public Class frm_BilliardsTable
                     ofrm.ShowDialog()
                     FillData()
                 Else
-                    ' A failure message appears only when the interface is Arabic; otherwise a
-                    ' failed delete shows nothing.
-                    If modGame.InterfaceLanguage = modGame.InterfaceArabic Then
-                        Dim ofrm As New frm_Msg(ChangeMessages("DeletenotcompletedSuccessfully"), False, 0)
-                        ofrm.ShowDialog()
-
-                    End If
+                    Dim ofrm As New frm_Msg(ChangeMessages("DeletenotcompletedSuccessfully"), False, 0)
+                    ofrm.ShowDialog()
 
                 End If
             End If
@@ -169,6 +167,7 @@ Public Class frm_BilliardsTable
                     Exit For
                 End If
             Next
+            If i = dgvDetails.Rows.Count Then Exit Sub
             Dim ofrm As New Frm_AddBilliardsTables("View", dgvDetails.Item("R_ID", i).Value.ToString)
             ofrm.MdiParent = Me.MdiParent
             ofrm.Show()
