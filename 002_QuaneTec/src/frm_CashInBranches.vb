@@ -78,8 +78,8 @@ Public Class frm_CashInBranches
 
         Dim ProgramSetting As String() = POSBuissnes.programsettings.GetAllSettings(PointNumber, CompID, LocalBranchNo)
         ' Zero-padded 24-hour text compares correctly as strings. With StartTime "06:00", 03:15
-        ' falls before "06:00:59", so the shift began yesterday; at 10:00 it ends tomorrow.
-        If DateTime.Now.ToString("HH:mm:ss") >= "00:00:00" And DateTime.Now.ToString("HH:mm:ss") < StartTime + ":59" Then
+        ' falls before "06:00:00", so the shift began yesterday; at 10:00 it ends tomorrow.
+        If DateTime.Now.ToString("HH:mm:ss") >= "00:00:00" And DateTime.Now.ToString("HH:mm:ss") < StartTime + ":00" Then
             dtpStartDate.Value = DateAdd(DateInterval.Day, -1, dtpStartDate.Value)
         ElseIf StartTime <> "00:00" Then
             dtpEndDate.Value = DateAdd(DateInterval.Day, 1, dtpEndDate.Value)
@@ -107,6 +107,7 @@ Public Class frm_CashInBranches
         lblCashTotal = "0.000"
         lblExpenses = "0.000"
         lblGiftTotalValue = "0.000"
+        lblBeginValue = "0.000"
         Dim TheCostOfDeleveryPercent As Double
         Dim DeliveryValuePercent As Double
         Dim DeliveryCount As Integer = POSBuissnes.PrintCrystalReport.GetDeleveryCountBranchs(CS, dtpStartDate.Value.ToShortDateString, dtpEndDate.Value.ToShortDateString, -1, -1, mtbStartTime.Text, mtbEndTime.Text, TotalReturnsValue, DeliveryValue, lblExpenses, CalDelValWithSalesReport, CalDelCostWithSalesReport, "")
