@@ -18,9 +18,10 @@ Public Class frm_CheckUpdateBranch
         Try
             dt = POSBuissnes.Rest.GetBranches()
         Catch ex As Exception
-            ' If the branch list cannot be fetched, no rows and no OK button are added, so only
-            ' the title bar can close the dialog.
-            Exit Sub
+            ' If the branch list cannot be fetched, the error is shown and the dialog opens with
+            ' no rows and only the OK button.
+            MessageBox.Show(ex.Message)
+            dt = New DataTable
         End Try
         ' Rows start 12 pixels down and step 36 per branch, so row i sits at 12 + 36*i; the third
         ' branch (i = 2) is at 84.
