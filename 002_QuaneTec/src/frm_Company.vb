@@ -314,9 +314,13 @@ Public Class frm_Company
             If MyImage IsNot Nothing Then
                 FldImageWidth = New Bitmap(MyImage, MyImage.Width, MyImage.Height)
                 FldMemoryStream = New MemoryStream
-                FldImageWidth.Save(FldMemoryStream, System.Drawing.Imaging.ImageFormat.Png)
-                FldImageData = FldMemoryStream.GetBuffer()
-                FldMemoryStream.Close()
+                Try
+                    FldImageWidth.Save(FldMemoryStream, System.Drawing.Imaging.ImageFormat.Png)
+                    FldImageData = FldMemoryStream.ToArray()
+                Finally
+                    FldMemoryStream.Close()
+                    FldImageWidth.Dispose()
+                End Try
                 Return FldImageData
             Else
                 Return Nothing
@@ -333,7 +337,9 @@ Public Class frm_Company
             If FldName IsNot DBNull.Value Then
                 FImageData = FldName
                 FldMemory = New MemoryStream(FImageData)
-                FldMyImage = Image.FromStream(FldMemory)
+                Using FldStreamImage As Image = Image.FromStream(FldMemory)
+                    FldMyImage = New Bitmap(FldStreamImage)
+                End Using
                 FldMemory.Close()
                 Return FldMyImage
             Else
