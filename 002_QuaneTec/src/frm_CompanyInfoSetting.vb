@@ -27,19 +27,24 @@ Public Class frm_CompanyInfoSetting
     Private Sub Btn_Logo_Click(sender As Object, e As EventArgs) Handles Btn_Logo.Click
         'Code to open the dialog choose file 
         With PFD_Logo
-            .Filter = "Image |*.bmp , *.jpg ,*.gif ,*.png ,*.tif | All Files | *.*"
-            .FilterIndex = 4
+            .Filter = "Image|*.bmp;*.jpg;*.gif;*.png;*.tif|All Files|*.*"
+            .FilterIndex = 1
             If .ShowDialog = DialogResult.OK Then
 
                 Dim fileName As String = Nothing
                 Try
                     ' If the file is not a readable image, FromFile throws. The catch shows the
                     ' message and leaves the previous logo and path in place.
-                    imgCompay.Image = Image.FromFile(.FileName)
+                    Dim newLogo As Image
+                    Using loaded As Image = Image.FromFile(.FileName)
+                        newLogo = New Bitmap(loaded)
+                    End Using
                     fileName = PFD_Logo.FileName
                     txtLogoPath.Text = fileName
 
-                    imgCompay.Image = Image.FromFile(fileName)
+                    Dim oldLogo As Image = imgCompay.Image
+                    imgCompay.Image = newLogo
+                    If oldLogo IsNot Nothing Then oldLogo.Dispose()
 
                 Catch ex As Exception
                     Dim frmErr As New frm_Msg(ChangeMessages("PleaseUsedJustFilesImage"), False, 0)
@@ -192,10 +197,11 @@ Public Class frm_CompanyInfoSetting
             ' With no logo, or on any failure, this returns Nothing and the company is still
             ' saved.
             If Not MyImage Is Nothing Then
-                Dim NewImage As New Bitmap(MyImage, MyImage.Width, MyImage.Height)
                 Dim stream As New MemoryStream
-                NewImage.Save(stream, System.Drawing.Imaging.ImageFormat.Png)
-                Dim ByteArray() As Byte = stream.GetBuffer()
+                Using NewImage As New Bitmap(MyImage, MyImage.Width, MyImage.Height)
+                    NewImage.Save(stream, System.Drawing.Imaging.ImageFormat.Png)
+                End Using
+                Dim ByteArray() As Byte = stream.ToArray()
                 stream.Close()
                 Return ByteArray
 
