@@ -12,7 +12,7 @@ Public Class frm_Contract
     Public isDoneAndSave As Boolean = False
     Public Result As Integer = 0
     ''' <summary>
-    ''' Node1 holds one entry per tree row in UpdateRecord, indexes 0 to 999. Node2 and LevelID are
+    ''' Node1 holds one entry per tree row in UpdateRecord and is resized to the row count. Node2 and LevelID are
     ''' replaced by Split results.
     ''' </summary>
     Dim Node1(999) As String, Node2(999) As String, LevelID(999) As String
@@ -23,6 +23,8 @@ Public Class frm_Contract
     Dim objRandom As New System.Random(CType(System.DateTime.Now.Ticks Mod System.Int32.MaxValue, Integer))
     Private nPointCardNumber As String
     Private nRendumNumber As Integer
+    Private UpdateDone As Boolean
+    Private PhoneFocusSet As Boolean
 
     ''' <summary>
     ''' ChangeLayoutLanguage runs before InitializeComponent, so whatever it sets is in place when
@@ -169,17 +171,17 @@ Public Class frm_Contract
                 Exit Sub
             Else
                 AddNewRecord()
-                If CloseWhenSave = True Then
+                If CloseWhenSave = True AndAlso Result = 0 Then
                     isDoneAndSave = True
                     ' The form closes only when AddNewRecord reported success (Result 0).
-                    If Result = 0 Then Me.Close()
+                    Me.Close()
 
                 End If
             End If
         ElseIf Opr = 2 Then
             CustomerIDReturn = txtCustNo.Text
             UpdateRecord()
-            If CloseWhenSave = True Then
+            If CloseWhenSave = True AndAlso UpdateDone Then
                 isDoneAndSave = True
                 Me.Close()
             End If
@@ -265,6 +267,7 @@ Public Class frm_Contract
         End If
     End Sub
     Private Sub UpdateRecord()
+        UpdateDone = False
         If Validation() Then Exit Sub
         Dim Answer As MsgBoxResult
         ' The second button (No) is the default, so pressing Enter does not confirm.
@@ -332,14 +335,15 @@ Public Class frm_Contract
             _tree_Name = _tree_Name & "-" & ID
 
             POSBuissnes.Contract.UpdateCustomerTree(Sub_ID, ID, _level, _Main_ID, _Tree_ID, _tree_Name)
-            ' Re-bases every tree row whose Node_ID contains this customer's ID. Split cuts the
-            ' name at the ID, and the last piece is appended to this customer's new name. Example:
-            ' ID 14, new name "5-9-14", row "2-14-20" splits into {"2-", "-20"}, giving
+            ' Re-bases every tree row whose Node_ID contains this customer's ID as a whole segment.
+            ' Split cuts the name at the ID, and the last piece is appended to this customer's new
+            ' name. Example: ID 14, new name "5-9-14", row "2-14-20" leaves the piece "-20", giving
             ' "5-9-14-20" at level 3 (the count of dashes). Rows under this customer move into its
             ' Main_ID and Tree_ID.
             Dim _tabletree As DataTable = POSBuissnes.Contract.SelectCustomer_TreeAll()
 
             If _tabletree.Rows.Count >= 1 Then
+                ReDim Node1(_tabletree.Rows.Count - 1)
 
                 For i As Integer = 0 To _tabletree.Rows.Count - 1
                     Dim _Tree_NameTemp As String = ""
@@ -358,13 +362,13 @@ Public Class frm_Contract
                     _Row_Tree_ID = _tabletree.Rows(i).Item("Tree_ID")
 
                     Node1(i) = _tabletree.Rows(i).Item("Node_ID").ToString
-                    Node2 = Split(Node1(i), CStr(ID))
+                    Node2 = Split("-" & Node1(i).Replace("-", "--") & "-", "-" & CStr(ID) & "-")
 
                     If Node2.Length > 1 Then
                         For k As Integer = 0 To Node2.Length - 1
                             _Tree_NameTemp = ""
                             _Tree_NameTemp = Node2(k)
-                            _Tree_NameTemp = _tree_Name & Node2(k)
+                            _Tree_NameTemp = _tree_Name & Node2(k).Replace("--", "-").TrimEnd("-"c)
                             LevelID = Split(_Tree_NameTemp, "-")
                             _LevelID_Temp = LevelID.Length - 1
                         Next
@@ -380,6 +384,7 @@ Public Class frm_Contract
                 _Tree_ID = _max_treeID
                 _tree_Name = Sub_ID
             End If
+            UpdateDone = True
             Dim frmMsg As New frm_Msg(SharedFunction.ChangeMessages("UpdateSuccessfully"), False, 0)
             frmMsg.ShowDialog()
             ClearComponetns()
@@ -647,7 +652,7 @@ Public Class frm_Contract
             cmbCustStatus.Focus()
             Return True
         ElseIf cmbPayType.SelectedValue = -1 Then
-            Dim frmMsg As New frm_Msg("PleaseChoosePaymentType", False, 0)
+            Dim frmMsg As New frm_Msg(SharedFunction.ChangeMessages("PleaseChoosePaymentType"), False, 0)
 
             frmMsg.ShowDialog()
             cmbPayType.Focus()
@@ -664,7 +669,7 @@ Public Class frm_Contract
         ElseIf CheckEmptyText(txtDiscount) Then
             Return True
         ElseIf Not IsNumeric(txtDiscount.Text) Then
-            Dim frmMsg As New frm_Msg("PleaseChooseNumbersOnly", False, 0)
+            Dim frmMsg As New frm_Msg(SharedFunction.ChangeMessages("PleaseChooseNumbersOnly"), False, 0)
 
             frmMsg.ShowDialog()
 
@@ -716,9 +721,11 @@ Public Class frm_Contract
         End If
     End Sub
     ''' <summary>
-    ''' Runs on every repaint, so focus returns to the phone box each time the form paints.
+    ''' Runs on every repaint, but only the first paint moves focus to the phone box.
     ''' </summary>
     Private Sub frmCustomer_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
+        If PhoneFocusSet Then Exit Sub
+        PhoneFocusSet = True
         txtCustPhone.Focus()
     End Sub
     ''' <summary>
@@ -832,13 +839,15 @@ Public Class frm_Contract
                 ' from the database. nCustomerID is taken beforehand because a successful save
                 ' clears txtCustNo.
                 RandomNumber = GetRandomNumber(10000, 999988)
+                If RandomNumber = -1 Then Exit Sub
                 tbPointCardAsVisaNumber.Text = RandomNumber
                 btn_StripSave.PerformClick()
-                PrintPointsCardNumber(nCustomerID)
+                If Result = 0 AndAlso txtCustNo.Text = "" Then PrintPointsCardNumber(nCustomerID)
 
             ElseIf Opr = 2 Then
                 nCustomerID = CInt(txtCustNo.Text)
                 RandomNumber = GetRandomNumber(10000, 999988)
+                If RandomNumber = -1 Then Exit Sub
                 tbPointCardAsVisaNumber.Text = RandomNumber
                 ' In edit mode the card number is stored directly. The save that follows writes it
                 ' again through UpdateRecord.
