@@ -195,9 +195,11 @@ Public Class frm_ConvertCurrency
             Else
                 ' The change is worked out in the foreign currency and then shown in local money.
                 ' With a total of 5.00, paying 6 at a rate of 2 shows 2.00.
-                changeAmount = Val(txtValuepaid.Text) - Val(txtTotalConvert.Text)
+                Dim totalConvert As Double
+                Double.TryParse(txtTotalConvert.Text, totalConvert)
+                changeAmount = Val(txtValuepaid.Text) - totalConvert
                 ' An amount of zero leaves the previous change text as it was.
-                If txtValuepaid.Text > 0 Then
+                If txtValuepaid.Text > 0 AndAlso dt.Rows.Count > 0 Then
 
 
                     txtChange.Text = Val(changeAmount * Val(dt.Rows(0)("Cur_Convert_Value"))).ToString("N2")
