@@ -8,7 +8,7 @@ Public Class frm_CreditCustomer
     Dim dtReceiptDate As New DataTable
     Dim dtTotalDepositByDate As New DataTable
     Dim SumOfCredit As Double = 0
-    Dim sum As Integer
+    Dim sum As Double
     Dim opr As Integer = 0
     Dim dSumOfCredit As Double = 0
 
@@ -69,6 +69,7 @@ Public Class frm_CreditCustomer
     Private Sub FillGridReceipt()
         dtReceipt = Receiptvoucher.ReturnReceiptInformation(CombCustomer.SelectedValue, dtpDepositeFrom.Value.Date.ToShortDateString, dtpDepositeTo.Value.Date.ToShortDateString)
         DataGridReceiptV.DataSource = dtReceipt
+        dtReceiptDate = dtReceipt
     End Sub
     Private Sub TotalCredit()
 
@@ -146,6 +147,7 @@ Public Class frm_CreditCustomer
             ' Changing dtpFrom here fires its ValueChanged handler, which reloads the credit grid
             ' again.
             CustRegesterationDate(Val(CombCustomer.SelectedValue))
+            ColorGrid()
 
         End If
 
@@ -246,10 +248,9 @@ Public Class frm_CreditCustomer
 
     Private Sub dtpDepositeTo_ValueChanged(sender As Object, e As EventArgs) Handles dtpDepositeTo.ValueChanged
 
-        ' This runs before FillGridReceipt, so Cheque scans the receipt rows loaded before this
-        ' refresh.
-        TotalDepositeByDate()
+        ' This runs after FillGridReceipt, so Cheque scans the receipt rows of the new range.
         FillGridReceipt()
+        TotalDepositeByDate()
 
     End Sub
     Private Sub buttCreditReport_Click(sender As Object, e As EventArgs) Handles btn_CreditReport.Click
@@ -291,6 +292,7 @@ Public Class frm_CreditCustomer
             Dim cust_Statment As New frmCrystal_ReportsViewer
             cust_Statment.r = PrintCrystalReport.StatmentOfAccount(dtpFrom.Value.ToShortDateString, dtpTo.Value.ToShortDateString, CombCustomer.SelectedValue, My.Settings.UserId, -1, CB_ShowAllPaymentsType.Checked, CompID)
             cust_Statment.ShowDialog()
+            cust_Statment.Dispose()
         Catch ex As Exception
 
         End Try
@@ -316,6 +318,7 @@ Public Class frm_CreditCustomer
         ' After rebinding, the first row (-1) is selected, so the pickers go back to the company
         ' start date.
         CustRegesterationDate(Val(CombCustomer.SelectedValue))
+        TotalDepositeByDate()
     End Sub
 
     Private Sub CombCustomer_KeyDown(sender As Object, e As KeyEventArgs) Handles CombCustomer.KeyDown
