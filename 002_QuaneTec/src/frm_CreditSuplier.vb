@@ -165,7 +165,7 @@ Public Class frm_CreditSuplier
 
         lblAllTotalDeposite.Text = (PaymentVoucher.ReturnPaymentAllTotalDepositeByDate(cmbSupplierName.SelectedValue, CB_ShowExtSupp.Checked)).ToString("0.000")
 
-        lblAllCAmmount.Text = Val(lblAllCreditAmount.Text) - (Val(lblAllTotalDeposite.Text)).ToString("0.000")
+        lblAllCAmmount.Text = (Val(lblAllCreditAmount.Text) - Val(lblAllTotalDeposite.Text)).ToString("0.000")
 
     End Sub
 
@@ -219,7 +219,7 @@ Public Class frm_CreditSuplier
             btn_StatmentOfAccount.Enabled = False
             lblAllCreditAmount.Text = PaymentVoucher.ReturnAllPaymentCreditInformation(cmbSupplierName.SelectedValue, CB_ShowExtSupp.Checked)
             lblAllTotalDeposite.Text = (PaymentVoucher.ReturnPaymentAllTotalDepositeByDate(cmbSupplierName.SelectedValue, CB_ShowExtSupp.Checked))
-            lblAllCAmmount.Text = Val(lblAllCreditAmount.Text) - (Val(lblAllTotalDeposite.Text))
+            lblAllCAmmount.Text = Round(Val(lblAllCreditAmount.Text) - (Val(lblAllTotalDeposite.Text)), 3)
         Else
             FillGridCredit()
             ColorGrid()
@@ -384,9 +384,10 @@ Public Class frm_CreditSuplier
             frmReport.r = PrintCrystalReport.SupplierStatmentOfAccount(dtpFrom.Value.ToShortDateString(), dtpTo.Value.ToShortDateString(),
                                                                        cmbSupplierName.SelectedValue, My.Settings.UserId, CompID, LocalBranchNo)
             frmReport.ShowDialog()
+            frmReport.Dispose()
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
