@@ -273,9 +273,9 @@ Partial Public Class frm_Customer
             tbPointCardAsVisaNumber.Text = ""
             sPointCard = 0
         Else
-            ' Setting 195 clears the form again and puts the car number into the phone box. The
-            ' same setting opens car registration after a save.
-            If arrSetting(195) Then
+            ' For a new customer with no card passed in, setting 195 clears the form again and puts
+            ' the car number into the phone box. The same setting opens car registration after a save.
+            If arrSetting(195) AndAlso Opr <> 2 AndAlso CardReader = "" AndAlso sPointCard = "" Then
                 btnNew_Click(sender, e)
                 txtCustPhone.Text = Cust_CarNo
 
@@ -477,7 +477,7 @@ Partial Public Class frm_Customer
         ExpirationCard = Txt_Expiry.Text
         CancelSave = False
         City = Cmd_City.Text
-        State = Cmd_City.SelectedText
+        State = Cmd_City.Text
         Email = txtCustEMail.Text
         country = cmbCountry.Text
         ZIPCode = Cmd_ZIPCODE.Text
@@ -509,7 +509,7 @@ Partial Public Class frm_Customer
                     ' The form is disposed before car registration opens. The car number and
                     ' odometer read back from that dialog are kept on these properties. Errors in
                     ' this step are swallowed.
-                    If arrSetting(195) = True Then
+                    If arrSetting(195) = True AndAlso Result = 0 Then
                         Me.Dispose()
                         Dim _sour As New frmCustomerCars()
                         _sour.Cust_Id = CustomerIDReturn
