@@ -106,9 +106,9 @@ Partial Public Class frm_Customer
             frm.ShowDialog()
             isDoneAndSave = False
         End If
-        ' On a duplicate name (-1) the form keeps its entries so the name can be corrected. Every
-        ' other result clears the form.
-        If Result <> -1 Then
+        ' On a duplicate name (-1) or a failed save (1) the form keeps its entries so they can be
+        ' corrected or retried. Every other result clears the form.
+        If Result <> -1 AndAlso Result <> 1 Then
             DisableControls()
             txtCustNo.Clear()
             ClearComponetns()
