@@ -77,9 +77,9 @@ Public Class frm_CustomerTree
 
                 ' Node_ID is a dash-separated path; splitting on the customer ID leaves more than
                 ' one piece only when that ID is in the path. The loop keeps only the last piece,
-                ' so depth is its dash count. For example, "3-7-12-15" split on 7 leaves "-12-15",
-                ' which gives a depth of 2.
-                GetLevel = Split(Level(i), Val(txt_CustID.Text))
+                ' so depth is its dash count. For example, "3-7-12-15" split on the whole element 7
+                ' leaves "12-15-", which gives a depth of 2.
+                GetLevel = Split("-" & Level(i) & "-", "-" & Val(txt_CustID.Text) & "-")
                 If GetLevel.Length > 1 Then
                     For mc = 0 To GetLevel.Length - 1
                         Qm = ""
@@ -106,11 +106,11 @@ Public Class frm_CustomerTree
             CreateTreeNodePanel(Full_Arr, Y_Level, X_Level)
         Else
             Btn_Main.BackColor = Color.Wheat
+            Btn_Main.Text = Val(txt_CustID.Text)
             Dr = Customer.GetCustomerInformations_ByID(Val(txt_CustID.Text), compID, LocalBranchNo)
             If Dr.Tables(0).Rows.Count > 0 Then
                 Btn_Main.Text = Dr.Tables(0).Rows(0).Item(3).ToString
             End If
-            Btn_Main.Text = Val(txt_CustID.Text)
             CreateTreeNodePanel(Full_Arr, Y_Level, X_Level)
 
         End If
@@ -156,14 +156,17 @@ Public Class frm_CustomerTree
             Get_St = DT_Setting.Rows(0).Item("G_St")
 
         End If
+        Dim oldNodes(groupItemPNL.Controls.Count - 1) As Control
+        groupItemPNL.Controls.CopyTo(oldNodes, 0)
         groupItemPNL.Controls.Clear()
+        If oldNodes.Length > 0 Then Me.BeginInvoke(New Action(Of Control())(AddressOf DisposeOldNodes), New Object() {oldNodes})
         For rowCount As Integer = 0 To x
             Dim difPointY As Integer = rowCount * 50
             Dim myCoulurRnom As New Random
-            ' Red and green grow by 50 per row, and FromArgb accepts only 0-255, so this coloring
-            ' holds for rows 0 to 5.
-            Dim myColurR As Integer = 0 + difPointY
-            Dim myColurG As Integer = 0 + difPointY
+            ' Red and green grow by 50 per row, and FromArgb accepts only 0-255, so from row 6
+            ' they stay at 255.
+            Dim myColurR As Integer = Math.Min(255, 0 + difPointY)
+            Dim myColurG As Integer = Math.Min(255, 0 + difPointY)
             Dim myColurB As Integer = 240 + difPointY
             For i = 0 To y
 
@@ -234,6 +237,14 @@ Public Class frm_CustomerTree
             Next
         Next
         lb_Tota.Text = Val(SumColText)
+    End Sub
+
+    Private Sub DisposeOldNodes(ByVal oldNodes As Control())
+        For Each oldNode As Control In oldNodes
+            Dim oldFont As Font = oldNode.Font
+            oldNode.Dispose()
+            If oldFont IsNot Control.DefaultFont AndAlso oldFont IsNot groupItemPNL.Font Then oldFont.Dispose()
+        Next
     End Sub
 
     Private Sub DynamicButtonGroup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
