@@ -105,8 +105,8 @@ Public Class frm_CustomerTree_Settinges
             intKeyAscii = 8
         Else
             ' The test is <= FromRange, so the bound itself is excluded. Number admits 48–57 (the
-            ' digits); Dob admits 46–57, which includes ".".
-            If intKeyAscii <= FromRange + 0 Or intKeyAscii > ToRange Then
+            ' digits); Dob admits 46 and 48–57, which includes ".".
+            If intKeyAscii <= FromRange + 0 Or intKeyAscii > ToRange Or intKeyAscii = 47 Then
                 intKeyAscii = 0
             End If
             If intKeyAscii = 0 Then
@@ -188,12 +188,12 @@ Public Class frm_CustomerTree_Settinges
                     Detail = 1
                     ' Percentages are stored as fractions, e.g. 5 entered saves 0.05. Fixed
                     ' amounts are saved as typed.
-                    level1 = Val(txt_l1.Text / 100)
-                    level2 = Val(txt_l2.Text / 100)
-                    level3 = Val(txt_l3.Text / 100)
-                    level4 = Val(txt_l4.Text / 100)
-                    level5 = Val(txt_l5.Text / 100)
-                    Dim valgeneral As Double = Val(txtG_Levelval.Text / 100)
+                    level1 = Val(txt_l1.Text) / 100
+                    level2 = Val(txt_l2.Text) / 100
+                    level3 = Val(txt_l3.Text) / 100
+                    level4 = Val(txt_l4.Text) / 100
+                    level5 = Val(txt_l5.Text) / 100
+                    Dim valgeneral As Double = Val(txtG_Levelval.Text) / 100
                     ' Per-level and general values are saved whichever mode is chosen; General and
                     ' Detail record which one applies.
                     Customer.UpdateCustomerTree_Setting(Val(txtUser_Tree.Text), ComLevel.SelectedIndex, level1, level2, level3, level4, level5, valgeneral, General, Detail)
@@ -211,12 +211,12 @@ Public Class frm_CustomerTree_Settinges
                 If ChPercentage2.Checked = True Then
 
                     Detail = 1
-                    level1 = Val(txt_l1.Text / 100)
-                    level2 = Val(txt_l2.Text / 100)
-                    level3 = Val(txt_l3.Text / 100)
-                    level4 = Val(txt_l4.Text / 100)
-                    level5 = Val(txt_l5.Text / 100)
-                    Dim valSuupgeneral As Double = Val(txtG_Levelval.Text / 100)
+                    level1 = Val(txt_l1.Text) / 100
+                    level2 = Val(txt_l2.Text) / 100
+                    level3 = Val(txt_l3.Text) / 100
+                    level4 = Val(txt_l4.Text) / 100
+                    level5 = Val(txt_l5.Text) / 100
+                    Dim valSuupgeneral As Double = Val(txtG_Levelval.Text) / 100
                     Customer.UpdateCustomerTree_Setting(Val(txtUser_Tree.Text), ComLevel.SelectedIndex, level1, level2, level3, level4, level5, valSuupgeneral, General, Detail)
                     IsOK = 1
                 Else
