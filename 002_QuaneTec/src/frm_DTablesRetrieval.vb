@@ -61,7 +61,16 @@ Public Class frm_DTablesRetrieval
                 Dim dtHoldTables As DataTable = New DataTable()
 
                 ' Each refresh replaces the whole button panel rather than adding to it.
+                Dim oldPanels(flpHoldTables.Controls.Count - 1) As Control
+                flpHoldTables.Controls.CopyTo(oldPanels, 0)
                 flpHoldTables.Controls.Clear()
+                For Each oldPanel As Control In oldPanels
+                    For Each oldButton As Control In oldPanel.Controls
+                        If oldButton.BackgroundImage IsNot Nothing Then oldButton.BackgroundImage.Dispose()
+                        If oldButton.Font IsNot oldPanel.Font Then oldButton.Font.Dispose()
+                    Next
+                    oldPanel.Dispose()
+                Next
                 ' bIsPurchaseHold must be set before the form loads, because Load builds the list
                 ' on its first call.
                 If bIsPurchaseHold = False Then
