@@ -109,11 +109,11 @@ Public Class frm_EnterPrice
     Private Sub ReturnTheValue()
         If ok.Text.Length > 0 Then
             ' Val gives 0 for "0." or "0.00", so those entries are refused here.
-            If Val(ok.Text) > 0 Then
+            If Val(ok.Text.Replace(",", "")) > 0 Then
 
                 ' This is the only place in this form that sets returnVlue. Cancel closes without
                 ' setting it, so the caller must not treat a closed form as a confirmed price.
-                returnVlue = Val(ok.Text)
+                returnVlue = Val(ok.Text.Replace(",", ""))
                 Me.Close()
             Else
                 Dim f As New frm_Msg(SharedFunction.ChangeMessages("Youmustenterapricegreaterthan0sothatyoucancompletetheprocessofplacingthenewprice"), False, 0)
@@ -167,12 +167,17 @@ Public Class frm_EnterPrice
 
         If ok.Text.Length > 0 Then
 
-            ' A rejected entry is cut by its last character, and that assignment fires this
-            ' handler again, so the shorter text is checked in turn.
+            ' A rejected entry is cut by the character before the caret (or its last character),
+            ' and that assignment fires this handler again, so the shorter text is checked in turn.
             If Not IsNumeric(ok.Text) Then
+                Dim caret As Integer = ok.SelectionStart
                 Dim f As New frm_Msg(SharedFunction.ChangeMessages("Pleaseenteravalidnumberanddonotrepeatthedecimal"), False, 0)
                 f.ShowDialog()
-                ok.Text = ok.Text.Substring(0, ok.Text.Length - 1)
+                If caret > 0 AndAlso caret <= ok.Text.Length Then
+                    ok.Text = ok.Text.Remove(caret - 1, 1)
+                Else
+                    ok.Text = ok.Text.Substring(0, ok.Text.Length - 1)
+                End If
                 ok.SelectAll()
                 ResultCorrectNimber = False
             Else
