@@ -46,6 +46,7 @@ Public Class frm_ErrorsPage
             Me.Close()
         Else
             Using frm As New frm_Password(False)
+                opr = 150
                 frm.ShowDialog()
                 Dim returnval As String = frm.returnVlue.ToString
                 ' A returned 0 skips both the match and the wrong-password message.
