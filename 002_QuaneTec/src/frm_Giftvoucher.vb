@@ -53,9 +53,9 @@ Public Class frm_Giftvoucher
     End Sub
     Private Sub RBCredit_CheckedChanged(sender As Object, e As EventArgs) Handles RB_Credit.CheckedChanged
         If RB_Credit.Checked Then
-            txtCustomerNo.Visible = False
-            lbl_CustName.Visible = False
-            cmbCustomerName.Visible = False
+            txtCustomerNo.Visible = True
+            lbl_CustName.Visible = True
+            cmbCustomerName.Visible = True
             cmbCustomerName.SelectedIndex = -1
             txtCustomerNo.Focus()
             paymentType = frmPayment.PaymentsTypes.Credit ' return the right value if the user choose credit mode
@@ -217,21 +217,25 @@ Public Class frm_Giftvoucher
             Return FileName
         Catch ex As Exception
             ' If copying into Images\Users fails, the picture is copied under its bare name into
-            ' the current working directory instead.
+            ' the current working directory instead. An empty name is returned, as the caller
+            ' only looks under Images\Users.
             Dim returnFileName As String = SplitsPath(Len - 1)
             Try
                 System.IO.File.Copy(SourcePath, returnFileName, True)
-                Return returnFileName
+                Return ""
 
             Catch ex2 As Exception
-                Dim allSplitsPath() As String = Split(returnFileName, "\")
-                Dim length2 As Integer = allSplitsPath.Length
-                Dim arraySlash() As String = Split(allSplitsPath(length2 - 1), ".")
-                Dim newName As String = Trim(imgPath.Text) + "." + arraySlash(1)
-                My.Computer.FileSystem.RenameFile(SourcePath, SourcePath)
-                System.IO.File.Copy(SourcePath, returnFileName, True)
+                Try
+                    Dim allSplitsPath() As String = Split(returnFileName, "\")
+                    Dim length2 As Integer = allSplitsPath.Length
+                    Dim arraySlash() As String = Split(allSplitsPath(length2 - 1), ".")
+                    Dim newName As String = Trim(imgPath.Text) + "." + arraySlash(1)
+                    My.Computer.FileSystem.RenameFile(SourcePath, SourcePath)
+                    System.IO.File.Copy(SourcePath, returnFileName, True)
+                Catch ex3 As Exception
+                End Try
 
-                Return returnFileName
+                Return ""
             End Try
 
         End Try
@@ -265,8 +269,8 @@ Public Class frm_Giftvoucher
             txtValue.Focus()
             Exit Sub
         End If
-        ' Only negative values are rejected here; zero passes.
-        If CDbl(txtValue.Text.Trim) < 0 Then
+        ' Zero and negative values are rejected here.
+        If CDbl(txtValue.Text.Trim) <= 0 Then
             Dim labletxt As String = ChangeMessages("pleaseenterthevaluethatisgreaterthanzero")
             Dim msgForm As New frm_Msg(labletxt, False, 0)
             msgForm.ShowDialog()
@@ -364,7 +368,8 @@ Public Class frm_Giftvoucher
     Private Sub txtCustomerNo_KeyUp(sender As Object, e As KeyEventArgs) Handles txtCustomerNo.KeyUp
         If e.KeyCode = Keys.Enter Then
             Try
-                cmbCustomerName.SelectedValue = txtCustomerNo.Text
+                cmbCustomerName.SelectedValue = CInt(txtCustomerNo.Text)
+                If cmbCustomerName.SelectedIndex = -1 Then Throw New ArgumentException("txtCustomerNo")
             Catch ex As Exception
                 Dim labletxt As String = ChangeMessages("customernumberisinvalid")
                 Dim msgForm As New frm_Msg(labletxt, False, 0)
