@@ -46,9 +46,9 @@ Public Class frm_GiftvoucherFromInvoice
     End Sub
     Private Sub RBCredit_CheckedChanged(sender As Object, e As EventArgs) Handles RB_Credit.CheckedChanged
         If RB_Credit.Checked Then
-            txtCustomerNo.Visible = False
-            lbl_CustName.Visible = False
-            cmbCustomerName.Visible = False
+            txtCustomerNo.Visible = True
+            lbl_CustName.Visible = True
+            cmbCustomerName.Visible = True
             cmbCustomerName.SelectedIndex = -1
             txtCustomerNo.Focus()
             paymentType = 7
@@ -137,8 +137,8 @@ Public Class frm_GiftvoucherFromInvoice
 
         imp.Filter = "Bitmap |*.bmp| JPG | *.jpg | GIF | *.gif | All Files|*.*"
         imp.FilterIndex = 4
-        ' Puts the working directory back after the dialog. The fallback copy in SavingImage uses
-        ' a relative target that resolves against it.
+        ' Puts the working directory back after the dialog. The fallback copies in SavingImage
+        ' target the Images\Users folder.
         imp.RestoreDirectory = True
 
         If imp.ShowDialog = Windows.Forms.DialogResult.OK Then
@@ -150,7 +150,9 @@ Public Class frm_GiftvoucherFromInvoice
 
             Try
                 ' Image.FromFile keeps the file open for as long as the image is alive.
-                imgVoucher.Image = Image.FromFile(mypath.FullName & "\Images\Users\" & img)
+                Using loaded As Image = Image.FromFile(mypath.FullName & "\Images\Users\" & img)
+                    imgVoucher.Image = New Bitmap(loaded)
+                End Using
                 imgVoucher.ImageLocation = mypath.FullName & "\Images\Users\" & imgPath.Text
             Catch ex As Exception
                 imgVoucher.Image = Nothing
@@ -194,9 +196,7 @@ Public Class frm_GiftvoucherFromInvoice
                     Else
                         Return ""
                     End If
-                End If
-
-                If modGame.InterfaceLanguage = modGame.InterfaceArabic Then
+                ElseIf modGame.InterfaceLanguage = modGame.InterfaceArabic Then
                     MyMsg1 = MessageBox.Show(SharedFunction.ChangeMessages("Pictureisexisted") & Environment.NewLine & SharedFunction.ChangeMessages("DoyouwanttoreplacetheoldPicture"), _
                                              SharedFunction.ChangeMessages("Replacepicture"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, _
                                              MessageBoxOptions.RightAlign)
@@ -229,16 +229,21 @@ Public Class frm_GiftvoucherFromInvoice
 
                 Dim tmp As String = part(leng - 1)
                 Try
-                    File.Copy(SourcePath, tmp, True)
+                    File.Copy(SourcePath, path & tmp, True)
                 Catch eeeee As Exception
-                    Dim part1() As String
-                    part1 = Split(tmp, "\")
-                    Dim leng1 As Integer = part1.Length
-                    Dim part2() As String
-                    part2 = Split(part1(leng1 - 1), ".")
-                    Dim newname As String = Trim(imgPath.Text) & "." & part2(1)
-                    My.Computer.FileSystem.RenameFile(SourcePath, SourcePath)
-                    File.Copy(SourcePath, tmp, True)
+                    ' If this copy fails too, or the name has no extension, no picture is kept.
+                    Try
+                        Dim part1() As String
+                        part1 = Split(tmp, "\")
+                        Dim leng1 As Integer = part1.Length
+                        Dim part2() As String
+                        part2 = Split(part1(leng1 - 1), ".")
+                        Dim newname As String = Trim(imgPath.Text) & "." & part2(1)
+                        File.Copy(SourcePath, path & newname, True)
+                        tmp = newname
+                    Catch ex3 As Exception
+                        tmp = ""
+                    End Try
                 End Try
 
                 Return tmp
@@ -268,7 +273,7 @@ Public Class frm_GiftvoucherFromInvoice
             msg.ShowDialog()
             txtValue.Focus()
             Exit Sub
-        ElseIf CDbl(txtValue.Text.Trim) < 0 Then
+        ElseIf CDbl(txtValue.Text.Trim) <= 0 Then
             Dim msg As New frm_Msg("please enter the value that is greater than zero", False, 0)
             msg.ShowDialog()
             txtValue.Focus()
