@@ -163,6 +163,12 @@ Public Class frm_HoldTablesRetrieval
 
             ' Removes the previous inner panel so a refresh does not stack a second set of
             ' buttons.
+            For Each oldPanel As Control In flpHoldTables.Controls.Cast(Of Control)().ToList()
+                For Each oldBtn As Control In oldPanel.Controls
+                    If oldBtn.BackgroundImage IsNot Nothing Then oldBtn.BackgroundImage.Dispose()
+                Next
+                oldPanel.Dispose()
+            Next
             flpHoldTables.Controls.Clear()
             If bIsPurchaseHold = False Then
                 Dim objhold As New POSBuissnes.Hold_Table
@@ -236,6 +242,7 @@ Public Class frm_HoldTablesRetrieval
                     TotalHold = Val(DtTable.Rows(i)("SumTotal")) + TotalHold
                     DynamicbtnTableHold.Name = "H" & DtTable.Rows(i)("SortedNo").ToString.ToString
 
+                    waterID = 0
                     Try
                         Dim oInvoice As New POSBuissnes.Invoice
                         oInvoice.iTable_No = DtTable.Rows(i)("Hold_Number")
@@ -385,7 +392,13 @@ Public Class frm_HoldTablesRetrieval
             End Try
 
             If IsAutomatic Then
-                DynamicbtnTableHold_Click(sender, e)
+                For Each holdPanel As Control In flpHoldTables.Controls
+                    Dim firstHold As Button = holdPanel.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Enabled)
+                    If firstHold IsNot Nothing Then
+                        DynamicbtnTableHold_Click(firstHold, e)
+                        Exit For
+                    End If
+                Next
                 Me.Close()
             End If
 
@@ -438,10 +451,10 @@ Public Class frm_HoldTablesRetrieval
         If cmdCustumerName.SelectedIndex = -1 Then
             If cmdCustumerName.Text.Trim.Length > 15 Then
                 card_no = CadId.Split("^")
-                If card_no.Length > 2 Then
+                If card_no.Length > 2 AndAlso card_no(0).Trim.Length >= 16 Then
 
                     Dim TbCust As New DataTable
-                    TbCust = POSBuissnes.Customer.SelectCustByCard(card_no(0).Trim.Substring(card_no(0).Length - 16, 16))
+                    TbCust = POSBuissnes.Customer.SelectCustByCard(card_no(0).Trim.Substring(card_no(0).Trim.Length - 16, 16))
                     If TbCust.Rows.Count > 0 Then
                         GetCustNameFromCard = TbCust.Rows(0)("Cust_Name")
                         Return GetCustNameFromCard
