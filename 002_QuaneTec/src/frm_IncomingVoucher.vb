@@ -136,6 +136,7 @@ Public Class frm_IncomingVoucher
     Private Sub EnableControls()
 
         EnableButtons()
+        btn_StripSave.Enabled = True
 
         Btn_InsertInvoiceOrder.Enabled = True
         Btn_InsertInvoiceOrder.Enabled = True
@@ -239,15 +240,24 @@ Public Class frm_IncomingVoucher
     End Sub
 
     ''' <summary>
-    ''' This fires every time focus leaves the expiry box. A line is built from the current item
-    ''' boxes, then focus goes back to the barcode for the next item.
+    ''' This fires every time focus leaves the expiry box. When a barcode is entered, a line is built
+    ''' from the current item boxes, the item boxes are cleared, then focus goes back to the barcode
+    ''' for the next item.
     ''' </summary>
     Private Sub txtP_EndDate_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtP_EndDate.LostFocus
         ' The row count is read before the row is added. Rows.Add appends at the end, so with 3
         ' rows the new line lands at index 3.
         Dim RowCount As Integer = GV_Details.Rows.Count
-        InsertDataToGrid(RowCount)
-        txtP_BarCode.Focus()
+        If Trim(txtP_BarCode.Text) <> "" Then
+            InsertDataToGrid(RowCount)
+            txtP_BarCode.Text = ""
+            txtP_Name.Text = ""
+            txtBouns.Text = ""
+            txtP_Qty.Text = ""
+            txtP_Price.Text = ""
+            txtP_EndDate.Text = ""
+            txtP_BarCode.Focus()
+        End If
     End Sub
 
     Private Sub InsertDataToGrid(ByVal RowNo As Integer)
@@ -259,9 +269,9 @@ Public Class frm_IncomingVoucher
         GV_Details.Item(2, RowNo).Value = Trim("Unit")
         GV_Details.Item(3, RowNo).Value = txtP_Qty.Text
         GV_Details.Item(4, RowNo).Value = txtP_Price.Text
-        ' The two texts are multiplied as numbers, so a non-numeric quantity or price throws here.
+        ' Each text is read with Val, so a non-numeric quantity or price counts as zero.
         ' For example, "3" and "2.5" give 7.5.
-        GV_Details.Item(5, RowNo).Value = Val(txtP_Qty.Text * txtP_Price.Text)
+        GV_Details.Item(5, RowNo).Value = Val(txtP_Qty.Text) * Val(txtP_Price.Text)
         GV_Details.Item(6, RowNo).Value = Format(txtP_EndDate.Text, 2)
 
     End Sub
@@ -281,9 +291,9 @@ Public Class frm_IncomingVoucher
     Private Sub SaveData()
         Dim ResultAs As Integer
         Dim IncomingVouchers_MaterObj As POSBuissnes.IncomingVouchers_Master
-        ' CheckData does not test these for numbers. CInt throws on a non-numeric ID, serial,
-        ' supplier invoice number or txtUserInsert.Tag.
-        IncomingVouchers_MaterObj = New POSBuissnes.IncomingVouchers_Master(CInt(txtIncomVouch_M_ID.Text), CInt(txtIncomVouch_M_Srl.Text), CInt(cmbStore_No.SelectedValue), CInt(txtUserInsert.Tag), CDate(txtIncomVouch_Date.Text), txtNotes.Text, CDate(txtIncomVouch_InDate.Text), CDate(txtRequestDate.Text), CInt(cmbCusvenNo.SelectedValue), CInt(txtIncomVouch_Cusven.Text))
+        ' CheckData does not test these for numbers. An empty or non-numeric ID is passed as 0;
+        ' CInt throws on a non-numeric serial, supplier invoice number or txtUserInsert.Tag.
+        IncomingVouchers_MaterObj = New POSBuissnes.IncomingVouchers_Master(CInt(Val(txtIncomVouch_M_ID.Text)), CInt(txtIncomVouch_M_Srl.Text), CInt(cmbStore_No.SelectedValue), CInt(txtUserInsert.Tag), CDate(txtIncomVouch_Date.Text), txtNotes.Text, CDate(txtIncomVouch_InDate.Text), CDate(txtRequestDate.Text), CInt(cmbCusvenNo.SelectedValue), CInt(txtIncomVouch_Cusven.Text))
         ' A return of 0 means success and any other value is shown as a failure.
         ResultAs = IncomingVouchers_MaterObj.IncomingVouchers_Master_Insert()
         Select Case ResultAs
