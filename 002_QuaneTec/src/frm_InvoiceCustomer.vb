@@ -10,6 +10,7 @@ Public Class frm_InvoiceCustomer
     Public CustomerIDReturn As String
     Public CloseWhenSave As Boolean = False
     Public isDoneAndSave As Boolean = False
+    Dim PhoneFocusSet As Boolean = False
 
     Public Sub New()
 
@@ -156,14 +157,14 @@ Public Class frm_InvoiceCustomer
             ' Validation returns True when input is invalid.
             If Validation() = True Then Exit Sub
             AddNewRecord()
-            If CloseWhenSave = True Then
+            If CloseWhenSave = True AndAlso Not btn_StripSave.Enabled Then
                 isDoneAndSave = True
                 Me.Close()
             End If
         ElseIf Opr = 2 Then
             CustomerIDReturn = txtCustNo.Text
             UpdateRecord()
-            If CloseWhenSave = True Then
+            If CloseWhenSave = True AndAlso Not btn_StripSave.Enabled Then
                 isDoneAndSave = True
                 Me.Close()
             End If
@@ -360,6 +361,7 @@ Public Class frm_InvoiceCustomer
             If CInt(RS.Tables(0).Rows(0).Item(20).ToString) <> 0 Then
                 Me.Cmb_D_Customer.SelectedValue = CInt(RS.Tables(0).Rows(0).Item(20).ToString)
                 CheckBox1.Checked = True
+                txt_D_No.Text = CInt(RS.Tables(0).Rows(0).Item(20).ToString)
             Else
                 CheckBox1.Checked = False
             End If
@@ -480,6 +482,8 @@ Public Class frm_InvoiceCustomer
     End Sub
 
     Private Sub frmInvoiceCustomer_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
+        If PhoneFocusSet Then Exit Sub
+        PhoneFocusSet = True
         txtCustPhone.Focus()
     End Sub
 
@@ -528,6 +532,7 @@ Public Class frm_InvoiceCustomer
 
         Else
             Cmb_D_Customer.Enabled = True
+            If Cmb_D_Customer.SelectedValue IsNot Nothing Then txt_D_No.Text = Cmb_D_Customer.SelectedValue.ToString
         End If
     End Sub
 
