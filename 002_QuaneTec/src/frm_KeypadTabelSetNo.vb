@@ -101,8 +101,10 @@ Public Class frm_KeypadTabelSetNo
             Dim BllUser As New POSBuissnes.User
             Dim DR As DataSet
             BllUser.UserID = variables.WaterID
+            If cmdCashier.SelectedValue Is Nothing Then Exit Sub
             DR = POSBuissnes.User.GetUserPermissionInformations_ByID(cmdCashier.SelectedValue, variables.CompID, variables.LocalBranchNo)
-            ' Expects at least one row back for the selected waiter; an empty result throws here.
+            ' Expects at least one row back for the selected waiter; an empty result exits silently.
+            If DR Is Nothing OrElse DR.Tables.Count = 0 OrElse DR.Tables(0).Rows.Count = 0 Then Exit Sub
             Dim Password = DR.Tables(0).Rows(0).Item("PasswordDeleteItems").ToString
             ' Accepts either the selected waiter's own password or the master password.
             If Password = ok.Text Or modGame.PasswordDeleteItems = ok.Text Then
