@@ -87,8 +87,9 @@ Public Class frm_MoveQuantity
     Private Sub gvInventoryProduct_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles gvInventoryProduct.CellEndEdit
         ' This only warns. The same limit is enforced again when saving.
         If Val(gvInventoryProduct.Item("Col_MovingQuantity", e.RowIndex).Value) > Val(gvInventoryProduct.Item("Col_CurrentQty", e.RowIndex).Value) Then
-            Dim Msg As New frm_Msg(SharedFunction.ChangeMessages("Quantitytobetransferredisgreaterthantheavailablequantity"), False, 0)
-            Msg.ShowDialog()
+            Using Msg As New frm_Msg(SharedFunction.ChangeMessages("Quantitytobetransferredisgreaterthantheavailablequantity"), False, 0)
+                Msg.ShowDialog()
+            End Using
         End If
     End Sub
 
@@ -100,6 +101,8 @@ Public Class frm_MoveQuantity
         Dim row As DataGridViewRow = gvInventoryProduct.Rows(e.RowIndex)
         If Val(row.Cells("Col_MovingQuantity").Value.ToString()) > Val(row.Cells("Col_CurrentQty").Value.ToString()) Then
             row.Cells("Col_MovingQuantity").Style.BackColor = Color.Red
+        Else
+            row.Cells("Col_MovingQuantity").Style.BackColor = Color.Empty
         End If
     End Sub
 
@@ -108,6 +111,10 @@ Public Class frm_MoveQuantity
             Dim DT As DataTable = Product.SelectQtyFromStore(cmbFromStore.SelectedValue)
             gvInventoryProduct.DataSource = DT
         Catch ex As Exception
+            gvInventoryProduct.DataSource = Nothing
+            Using Msg As New frm_Msg(ex.Message, False, 0)
+                Msg.ShowDialog()
+            End Using
         End Try
     End Sub
 
@@ -149,6 +156,7 @@ Public Class frm_MoveQuantity
             Catch ex As Exception
                 Dim Msg As New frm_Msg(SharedFunction.ChangeMessages("Transfernotsuccessfullyforallitems"), False, 0)
                 Msg.ShowDialog()
+                FillGrid()
                 Exit Sub
             End Try
 
