@@ -49,6 +49,7 @@ Public Class frm_Msg
                 Me.Dispose()
             Else
                 lbl_TimeShow.Text = 5
+                StartTime = 5
                 Timer2.Enabled = True
             End If
         ElseIf Val(lbl_TimeShow.Text) = StartTime Then
