@@ -165,10 +165,9 @@ Public Class frm_OffersDetails
             End If
         End If
 
-        ' The loaded data is kept only in update mode (opr = 2) when the offer has both conditions
-        ' and gift settings. Otherwise everything loaded above is discarded and the form is reset
-        ' for entering a new condition.
-        If dtTableOffer.Rows.Count > 0 And dtTableCondition1.Rows.Count > 0 And opr = 2 Then
+        ' The loaded data is kept when the offer has both conditions and gift settings. Otherwise
+        ' everything loaded above is discarded and the form is reset for entering a new condition.
+        If dtTableOffer.Rows.Count > 0 And dtTableCondition1.Rows.Count > 0 Then
             btn_StripSave.Enabled = False
             btn_StripUpdate.Enabled = True
             btn_StripDelete.Enabled = True
@@ -412,7 +411,7 @@ Public Class frm_OffersDetails
     End Sub
 
     Private Sub cmbNameProduct_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbNameProduct.SelectionChangeCommitted
-        If cmbNameProduct.SelectedValue <> 0 Then
+        If cmbNameProduct.SelectedValue IsNot Nothing AndAlso cmbNameProduct.SelectedValue.ToString <> "0" Then
             txtBarcod.Text = cmbNameProduct.SelectedValue
         Else
             txtBarcod.Text = ""
@@ -516,10 +515,13 @@ Public Class frm_OffersDetails
                         objCondition.OfferInsertConditionItems(cmbNameOffer.SelectedValue, Val(txtActiveG_ID.Text), dtTableInformation.Rows(n).Item("Barcod"), gvItemProduct.Rows(n).Cells.Item("Col_Qty").EditedFormattedValue, gvItemProduct.Rows(n).Cells.Item("Col_ProductPriceOffer").EditedFormattedValue, Val(NumberProduct()), CB_AllowShowAllProducts.Checked)
                     Next
                 Else
-                    ' When the number is already listed, the row at the current cell is removed
-                    ' before re-adding. This relies on the current row being that condition, as
-                    ' set by gvCondition_MouseClick.
-                    gvCondition.Rows.Remove(gvCondition.Rows(gvCondition.CurrentCell.RowIndex))
+                    ' When the number is already listed, the rows with that number are removed
+                    ' before re-adding.
+                    For n As Integer = dtTableCondition.Rows.Count - 1 To 0 Step -1
+                        If Val(txtActiveG_ID.Text) = dtTableCondition.Rows(n).Item("No") Then
+                            dtTableCondition.Rows.RemoveAt(n)
+                        End If
+                    Next
 
                     dtTableCondition.Rows.Add(Val(txtActiveG_ID.Text), txtActiveG_AName.Text)
                     For n As Integer = 0 To dtTableInformation.Rows.Count - 1
@@ -726,6 +728,7 @@ Public Class frm_OffersDetails
             txtGiftQty.Visible = True
             lbl_SellPriceInOffer.Visible = True
             txtPriceGift.Visible = True
+            btn_InsertProductGift.Visible = True
             gvProductsGift.Visible = True
         End If
     End Sub
@@ -879,7 +882,7 @@ Public Class frm_OffersDetails
         ' Each result holds only the last call of its loop. If neither loop runs, both stay 0 and
         ' the save is reported as successful. A result of 1 shows the failure message and leaves
         ' the entries on screen.
-        If resultConditions = 0 Or resultItemGift = 0 Then
+        If resultConditions = 0 And resultItemGift = 0 Then
             If InterfaceLanguage = InterfaceArabic Then
                 Dim obj As New frm_Msg("تمت عمليه الحفظ بنجاح", False, 0)
                 obj.ShowDialog()
@@ -890,8 +893,10 @@ Public Class frm_OffersDetails
 
 
         ElseIf resultConditions = -1 Or resultItemGift = -1 Then
-            Dim obj As New frm_Msg(ChangeMessages("SavedSuccessfully"), False, 0)
+            Dim obj As New frm_Msg(ChangeMessages("WorningThisnameAlreadyUsed"), False, 0)
             obj.ShowDialog()
+
+            Exit Sub
 
 
         ElseIf resultConditions = -1 Or resultItemGift = -1 Then
@@ -1030,11 +1035,11 @@ Public Class frm_OffersDetails
     ''' The discount applies only up to 100 and has no lower bound. An empty box gives Val 0, which
     ''' keeps the stored price. The gift table is rebuilt from the current condition's stored items,
     ''' with each price reduced. Example: price 50 at 20 gives 50 - 50 * 20 / 100 = 40. Values over
-    ''' 100 leave the table untouched. e.Cancel is never set, so focus can always leave the box. A
-    ''' current cell in gvCondition is required.
+    ''' 100 leave the table untouched. e.Cancel is never set, so focus can always leave the box.
+    ''' Without a current cell in gvCondition, nothing changes.
     ''' </summary>
     Private Sub txtSameItemDiscount_Validating(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtSameItemDiscount.Validating
-        If Val(txtSameItemDiscount.Text) <= 100 Then
+        If Val(txtSameItemDiscount.Text) <= 100 AndAlso gvCondition.CurrentCell IsNot Nothing Then
 
             Dim dtTable1 As DataTable = objCondition.selectOfferConditions_ByCondition_No(gvCondition.Rows(gvCondition.CurrentCell.RowIndex).Cells("Col_No").Value, CompanyIncludeTax, SalePriceType)
             If dtTable1.Rows.Count > 0 Then
@@ -1048,7 +1053,7 @@ Public Class frm_OffersDetails
     End Sub
 
     Private Sub cmbProductGift_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbProductGift.SelectionChangeCommitted
-        If cmbProductGift.SelectedValue <> 0 Then
+        If cmbProductGift.SelectedValue IsNot Nothing AndAlso cmbProductGift.SelectedValue.ToString <> "0" Then
             txtGiftProductBarcod.Text = cmbProductGift.SelectedValue
         Else
             txtGiftProductBarcod.Text = ""
