@@ -118,6 +118,7 @@ Public Class frm_OffersDetailsNew
 
         ' Each offer selection starts from an empty table; the stored items are copied in below.
         CreatTableOfItem(dtTableInformation)
+        GV_ItemProduct.DataSource = Nothing
         Dim dt As DataTable
         Dim i As Integer
         dt = Offer.GetOfferNew(cmbNameOffer.SelectedValue, CompanyIncludeTax, SalePriceType, CompID, LocalBranchNo)
@@ -284,8 +285,8 @@ Public Class frm_OffersDetailsNew
     End Sub
     Private Sub cmbNameProduct_SelectionChangeCommitted(sender As Object, e As System.EventArgs) Handles cmbNameProduct.SelectionChangeCommitted
 
-        ' SelectedValue is a barcode compared with 0 by late binding.
-        If cmbNameProduct.SelectedValue <> 0 Then
+        ' SelectedValue is a barcode, compared with "0" as text.
+        If cmbNameProduct.SelectedValue IsNot Nothing AndAlso cmbNameProduct.SelectedValue.ToString <> "0" Then
             txtBarcod.Text = cmbNameProduct.SelectedValue
         Else
             txtBarcod.Text = ""
@@ -322,6 +323,9 @@ Public Class frm_OffersDetailsNew
                 dt = objCondition.selectProductByBarcod(cmbNameProduct.SelectedValue, CompanyIncludeTax, SalePriceType)
                 If dt.Rows.Count = 0 Then Exit Sub
                 ' Insert a new row, or update the row CheckOffer found for the same barcode.
+                If RowNumber >= dtTableInformation.Rows.Count OrElse dtTableInformation.Rows(RowNumber).Item("Barcod").ToString <> dt.Rows(i).Item("P_Barcode").ToString Then
+                    RowNumber = 1000000
+                End If
                 If RowNumber = 1000000 Then
                     dtTableInformation.Rows.Add(dt.Rows(i).Item("P_Barcode"), dt.Rows(i).Item("P_ADesc"), dt.Rows(i).Item("P_Price1"), txtQtyOffer.Text, dt.Rows(i).Item("P_Cost") * Val(txtQtyOffer.Text), ComputeOfferPrice(dt.Rows(i).Item("P_Cost"), dt.Rows(i).Item("P_Price1")), dt.Rows(i).Item("P_SubCat_No"))
                 Else
@@ -340,7 +344,8 @@ Public Class frm_OffersDetailsNew
             End If
 
         Catch ex As Exception
-
+            Dim msg As New frm_Msg(ex.Message, False, 0)
+            msg.ShowDialog()
         End Try
     End Sub
     ''' <summary>
