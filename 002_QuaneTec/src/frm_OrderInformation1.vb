@@ -58,8 +58,11 @@ Public Class frm_OrderInformation1
                                   Me.lblGot.Visible = True
 
                                   Me.lblGot.Text = "You got discount " & dtOrder.Rows(0)("Discount") * 100 & "%"
-                                  Dim fs As New System.IO.FileStream(System.IO.Directory.GetCurrentDirectory & "\Images\Approve.png", System.IO.FileMode.Open, System.IO.FileAccess.Read)
-                                  Me.imgDisplayScreen.Image = System.Drawing.Image.FromStream(fs)
+                                  Using fs As New System.IO.FileStream(System.IO.Directory.GetCurrentDirectory & "\Images\Approve.png", System.IO.FileMode.Open, System.IO.FileAccess.Read)
+                                      Using img As System.Drawing.Image = System.Drawing.Image.FromStream(fs)
+                                          SetScreenImage(New Bitmap(img))
+                                      End Using
+                                  End Using
                                   Me.imgDisplayScreen.BackgroundImageLayout = ImageLayout.Stretch
                               End Sub)
 
@@ -115,7 +118,7 @@ Public Class frm_OrderInformation1
         If ImageName <> "" Then
             Try
                 ' A missing product picture leaves the screen blank.
-                Me.imgDisplayScreen.Image = System.Drawing.Image.FromFile(mypath.FullName & "\Images\Products\views\" & ImageName)
+                SetScreenImage(System.Drawing.Image.FromFile(mypath.FullName & "\Images\Products\views\" & ImageName))
             Catch ex As Exception
                 Me.imgDisplayScreen.Image = Nothing
             End Try
@@ -133,7 +136,7 @@ Public Class frm_OrderInformation1
                 ' Adverts rotate one file per change of LastInvRest and wrap around, so with 3
                 ' files cnt runs 0, 1, 2, 0.
                 imagePath = Path.Combine(mypath.FullName, "ADV", ArrFilesName(cnt))
-                Me.imgDisplayScreen.Image = System.Drawing.Image.FromFile(imagePath)
+                SetScreenImage(System.Drawing.Image.FromFile(imagePath))
 
                 cnt += 1
                 If cnt > numberOfFiles - 1 Then
@@ -141,7 +144,7 @@ Public Class frm_OrderInformation1
                 End If
                 LastOrderInv = LastInvRest
             ElseIf LastOrderInv = LastInvRest And imagePath <> "" Then
-                Me.imgDisplayScreen.Image = System.Drawing.Image.FromFile(imagePath)
+                SetScreenImage(System.Drawing.Image.FromFile(imagePath))
             End If
         Catch ex As Exception
             Me.imgDisplayScreen.Image = Nothing
@@ -149,6 +152,12 @@ Public Class frm_OrderInformation1
             cnt = 0
 
         End Try
+    End Sub
+
+    Private Sub SetScreenImage(ByVal img As System.Drawing.Image)
+        Dim old As System.Drawing.Image = Me.imgDisplayScreen.Image
+        Me.imgDisplayScreen.Image = img
+        If old IsNot Nothing AndAlso old IsNot img Then old.Dispose()
     End Sub
 
     Sub setimagePayed(ByVal TShow As Boolean)
@@ -160,7 +169,9 @@ Public Class frm_OrderInformation1
 
             Try
                 fs = New FileStream(mypath.FullName & "\Images\PointsLarge.jpg", FileMode.Open, FileAccess.Read)
-                Me.PicPoints.Image = Image.FromStream(fs)
+                Using img As System.Drawing.Image = Image.FromStream(fs)
+                    Me.PicPoints.Image = New Bitmap(img)
+                End Using
                 fs.Close()
                 Me.PicPoint1.Image = System.Drawing.Image.FromFile(mypath.FullName & "\Images\CreditCardAnimation.gif")
 
