@@ -17,7 +17,7 @@ Partial Public Class frm_OrderSecreen1X
             command.Dispose()
             connection.Dispose()
         Catch ex As Exception
-
+            Me.ds3.Tables.Add("Table")
         End Try
     End Sub
 
@@ -302,7 +302,7 @@ Partial Public Class frm_OrderSecreen1X
                             ExecuteUpdateQuery("DELETE ScreensTransactions WHERE Invoice_No = " & ds3.Tables(0).Rows(0).Item("Invoice_No").ToString, False)
                             ExecuteUpdateQuery("UPDATE MasterInvoice SET ReturnToOrderScreen1 = 1 WHERE (Invoice_No = " & ds3.Tables(0).Rows(0).Item("Invoice_No").ToString() & ")", False)
                         Else
-                            ExecuteUpdateQuery("DELETE ScreensTransactions WHERE TableNo = " & ds3.Tables(0).Rows(0).Item("TableNo").ToString, False)
+                            ExecuteUpdateQuery("DELETE ScreensTransactions WHERE ScreenNo = 1 AND TableNo = " & ds3.Tables(0).Rows(0).Item("TableNo").ToString & " AND Invoice_No = " & ds3.Tables(0).Rows(0).Item("Invoice_No").ToString, False)
                             ExecuteUpdateQuery("UPDATE TempSlaveTable SET ReturnToOrderScreen1 = 1 WHERE (order_no = " & ds3.Tables(0).Rows(0).Item("Invoice_No").ToString() & " AND Table_No = " & ds3.Tables(0).Rows(0).Item("TableNo").ToString & ")", False)
                         End If
                     End If
@@ -319,7 +319,7 @@ Partial Public Class frm_OrderSecreen1X
                         ExecuteUpdateQuery("DELETE ScreensTransactions WHERE Invoice_No = " & ds3.Tables(0).Rows(0).Item("Invoice_No").ToString, False)
                         ExecuteUpdateQuery("UPDATE MasterInvoice SET ReturnToOrderScreen1 = 1 WHERE (Invoice_No = " & ds3.Tables(0).Rows(0).Item("Invoice_No").ToString() & ")", False)
                     Else
-                        ExecuteUpdateQuery("DELETE ScreensTransactions WHERE TableNo = " & ds3.Tables(0).Rows(0).Item("TableNo").ToString, False)
+                        ExecuteUpdateQuery("DELETE ScreensTransactions WHERE ScreenNo = 1 AND TableNo = " & ds3.Tables(0).Rows(0).Item("TableNo").ToString & " AND Invoice_No = " & ds3.Tables(0).Rows(0).Item("Invoice_No").ToString, False)
                         ExecuteUpdateQuery("UPDATE TempSlaveTable SET ReturnToOrderScreen1 = 1 WHERE (order_no = " & ds3.Tables(0).Rows(0).Item("Invoice_No").ToString() & " AND Table_No = " & ds3.Tables(0).Rows(0).Item("TableNo").ToString & ")", False)
                     End If
                     btnExecute_Click()
@@ -333,7 +333,7 @@ Partial Public Class frm_OrderSecreen1X
                             ExecuteUpdateQuery("DELETE ScreensTransactions WHERE Invoice_No = " & ds3.Tables(0).Rows(0).Item("Invoice_No").ToString, False)
                             ExecuteUpdateQuery("UPDATE MasterInvoice SET ReturnToOrderScreen1 = 1 WHERE (Invoice_No = " & ds3.Tables(0).Rows(0).Item("Invoice_No").ToString() & ")", False)
                         Else
-                            ExecuteUpdateQuery("DELETE ScreensTransactions WHERE TableNo = " & ds3.Tables(0).Rows(0).Item("TableNo").ToString, False)
+                            ExecuteUpdateQuery("DELETE ScreensTransactions WHERE ScreenNo = 1 AND TableNo = " & ds3.Tables(0).Rows(0).Item("TableNo").ToString & " AND Invoice_No = " & ds3.Tables(0).Rows(0).Item("Invoice_No").ToString, False)
                             ExecuteUpdateQuery("UPDATE TempSlaveTable SET ReturnToOrderScreen1 = 1 WHERE (order_no = " & ds3.Tables(0).Rows(0).Item("Invoice_No").ToString() & " AND Table_No = " & ds3.Tables(0).Rows(0).Item("TableNo").ToString & ")", False)
                         End If
                     End If
