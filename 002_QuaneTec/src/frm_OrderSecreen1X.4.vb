@@ -57,7 +57,7 @@ Partial Public Class frm_OrderSecreen1X
         ' keep the slots consistent.
         If lblTimeEnd2.Visible Then
             If ((lblTimer2.Tag) <> Now.Date.ToString("dd/MM/yyyy")) Then
-                Dim timeDiff = New TimeSpan(Now.Hour + 24 - CDate(Now.ToShortDateString & " " & lblTimer2.Text.Replace("-", "")).Hour, Now.Minute - CDate(Now.ToShortDateString & " " & lblTimer2.Text).Minute, Now.Second - CDate(Now.ToShortDateString & " " & lblTimer2.Text).Second)
+                Dim timeDiff = New TimeSpan(Now.Hour + 24 - CDate(Now.ToShortDateString & " " & lblTimer2.Text.Replace("-", "")).Hour, Now.Minute - CDate(Now.ToShortDateString & " " & lblTimer2.Text.Replace("-", "")).Minute, Now.Second - CDate(Now.ToShortDateString & " " & lblTimer2.Text.Replace("-", "")).Second)
                 lblTimeEnd2.Text = timeDiff.ToString.Replace("-", "")
             Else
                 Dim timeDiff = New TimeSpan(Now.Hour - CDate(Now.ToShortDateString & " " & lblTimer2.Text.Replace("-", "")).Hour, Now.Minute - CDate(Now.ToShortDateString & " " & lblTimer2.Text.Replace("-", "")).Minute, Now.Second - CDate(Now.ToShortDateString & " " & lblTimer2.Text.Replace("-", "")).Second)
@@ -80,7 +80,7 @@ Partial Public Class frm_OrderSecreen1X
                 lblTimeEnd3.Text = timeDiff.ToString.Replace("-", "")
 
             Else
-                Dim timeDiff = New TimeSpan(Now.Hour - CDate(Now.ToShortDateString & " " & lblTimer3.Text.Replace("-", "")).Hour, Now.Minute - CDate(Now.ToShortDateString & " " & lblTimer3.Text).Minute, Now.Second - CDate(Now.ToShortDateString & " " & lblTimer3.Text.Replace("-", "")).Second)
+                Dim timeDiff = New TimeSpan(Now.Hour - CDate(Now.ToShortDateString & " " & lblTimer3.Text.Replace("-", "")).Hour, Now.Minute - CDate(Now.ToShortDateString & " " & lblTimer3.Text.Replace("-", "")).Minute, Now.Second - CDate(Now.ToShortDateString & " " & lblTimer3.Text.Replace("-", "")).Second)
                 lblTimeEnd3.Text = timeDiff.ToString.Replace("-", "")
             End If
             If (lblTimeEnd3.ForeColor <> Color.Red) Then
