@@ -42,7 +42,7 @@ Partial Public Class frm_OrderSecreen1X
         If CType(TableLayoutPanel1.Controls(gbxOrderNo).Controls(dgvOrderNo), DataGridView).DisplayedRowCount(False) < CType(TableLayoutPanel1.Controls(gbxOrderNo).Controls(dgvOrderNo), DataGridView).RowCount AndAlso CType(TableLayoutPanel1.Controls(gbxOrderNo).Controls(dgvOrderNo), DataGridView).Rows(CType(TableLayoutPanel1.Controls(gbxOrderNo).Controls(dgvOrderNo), DataGridView).DisplayedRowCount(False)).Index <> CType(TableLayoutPanel1.Controls(gbxOrderNo).Controls(dgvOrderNo), DataGridView).Rows(CType(TableLayoutPanel1.Controls(gbxOrderNo).Controls(dgvOrderNo), DataGridView).RowCount - 1).Index Then
 
             MaxViewRow = CType(TableLayoutPanel1.Controls(gbxOrderNo).Controls(dgvOrderNo), DataGridView).DisplayedRowCount(False)
-            Dim RowIndexX As Integer = CType(TableLayoutPanel1.Controls(gbxOrderNo).Controls(dgvOrderNo), DataGridView).Rows(CType(TableLayoutPanel1.Controls(gbxOrderNo).Controls(dgvOrderNo), DataGridView).DisplayedRowCount(False)).Cells(2).Value
+            Dim RowIndexX As Integer = CType(TableLayoutPanel1.Controls(gbxOrderNo).Controls(dgvOrderNo), DataGridView).Rows(CType(TableLayoutPanel1.Controls(gbxOrderNo).Controls(dgvOrderNo), DataGridView).DisplayedRowCount(False) - 1).Cells(2).Value
 
             If CType(TableLayoutPanel1.Controls(gbxOrderNo).Controls(dgvOrderNo), DataGridView).Tag = 0 Then
 
@@ -116,6 +116,7 @@ Partial Public Class frm_OrderSecreen1X
             connection.Dispose()
 
         Catch ex As Exception
+            If ds2.Tables.Count = 0 Then ds2.Tables.Add("Table")
         End Try
     End Sub
 
