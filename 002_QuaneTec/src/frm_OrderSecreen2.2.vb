@@ -30,9 +30,9 @@ Partial Public Class frm_OrderSecreen2
                 Dim elapsed As New TimeSpan(hours, minutes, Seconds)
                 lblTimeEnd1.Text = elapsed.ToString
             End If
-            ' The elapsed text is read back as a time of day. Any hour above zero means at least
-            ' 60 minutes, so the count turns red from 00:20:00 on and stays black below that.
-            If CDate(lblTimeEnd1.Text).Hour > 0 Or CDate(lblTimeEnd1.Text).Minute >= 20 Then
+            ' The elapsed text is read back as a span. The count turns red from 00:20:00 on and
+            ' stays black below that.
+            If TimeSpan.Parse(lblTimeEnd1.Text).TotalMinutes >= 20 Then
                 lblTimeEnd1.ForeColor = Color.Red
             Else
                 lblTimeEnd1.ForeColor = Color.Black
@@ -56,7 +56,7 @@ Partial Public Class frm_OrderSecreen2
                 Dim elapsed As New TimeSpan(hours, minutes, Seconds)
                 lblTimeEnd2.Text = elapsed.ToString
             End If
-            If CDate(lblTimeEnd2.Text).Hour > 0 Or CDate(lblTimeEnd2.Text).Minute >= 20 Then
+            If TimeSpan.Parse(lblTimeEnd2.Text).TotalMinutes >= 20 Then
                 lblTimeEnd2.ForeColor = Color.Red
             Else
                 lblTimeEnd2.ForeColor = Color.Black
@@ -84,7 +84,7 @@ Partial Public Class frm_OrderSecreen2
                 Dim elapsed As New TimeSpan(hours, minutes, Seconds)
                 lblTimeEnd3.Text = elapsed.ToString
             End If
-            If CDate(lblTimeEnd3.Text).Hour > 0 Or CDate(lblTimeEnd3.Text).Minute >= 20 Then
+            If TimeSpan.Parse(lblTimeEnd3.Text).TotalMinutes >= 20 Then
                 lblTimeEnd3.ForeColor = Color.Red
             Else
                 lblTimeEnd3.ForeColor = Color.Black
@@ -109,7 +109,7 @@ Partial Public Class frm_OrderSecreen2
                 Dim elapsed As New TimeSpan(hours, minutes, Seconds)
                 lblTimeEnd4.Text = elapsed.ToString
             End If
-            If CDate(lblTimeEnd4.Text).Hour > 0 Or CDate(lblTimeEnd4.Text).Minute >= 20 Then
+            If TimeSpan.Parse(lblTimeEnd4.Text).TotalMinutes >= 20 Then
                 lblTimeEnd4.ForeColor = Color.Red
             Else
                 lblTimeEnd4.ForeColor = Color.Black
@@ -132,7 +132,7 @@ Partial Public Class frm_OrderSecreen2
                 Dim elapsed As New TimeSpan(hours, minutes, Seconds)
                 lblTimeEnd5.Text = elapsed.ToString
             End If
-            If CDate(lblTimeEnd5.Text).Hour > 0 Or CDate(lblTimeEnd5.Text).Minute >= 20 Then
+            If TimeSpan.Parse(lblTimeEnd5.Text).TotalMinutes >= 20 Then
                 lblTimeEnd5.ForeColor = Color.Red
             Else
                 lblTimeEnd5.ForeColor = Color.Black
@@ -155,7 +155,7 @@ Partial Public Class frm_OrderSecreen2
                 Dim elapsed As New TimeSpan(hours, minutes, Seconds)
                 lblTimeEnd6.Text = elapsed.ToString
             End If
-            If CDate(lblTimeEnd6.Text).Hour > 0 Or CDate(lblTimeEnd6.Text).Minute >= 20 Then
+            If TimeSpan.Parse(lblTimeEnd6.Text).TotalMinutes >= 20 Then
                 lblTimeEnd6.ForeColor = Color.Red
             Else
                 lblTimeEnd6.ForeColor = Color.Black
@@ -179,7 +179,7 @@ Partial Public Class frm_OrderSecreen2
                 Dim elapsed As New TimeSpan(hours, minutes, Seconds)
                 lblTimeEnd7.Text = elapsed.ToString
             End If
-            If CDate(lblTimeEnd7.Text).Hour > 0 Or CDate(lblTimeEnd7.Text).Minute >= 20 Then
+            If TimeSpan.Parse(lblTimeEnd7.Text).TotalMinutes >= 20 Then
                 lblTimeEnd7.ForeColor = Color.Red
             Else
                 lblTimeEnd7.ForeColor = Color.Black
@@ -203,7 +203,7 @@ Partial Public Class frm_OrderSecreen2
                 Dim elapsed As New TimeSpan(hours, minutes, Seconds)
                 lblTimeEnd8.Text = elapsed.ToString
             End If
-            If CDate(lblTimeEnd8.Text).Hour > 0 Or CDate(lblTimeEnd8.Text).Minute >= 20 Then
+            If TimeSpan.Parse(lblTimeEnd8.Text).TotalMinutes >= 20 Then
                 lblTimeEnd8.ForeColor = Color.Red
             Else
                 lblTimeEnd8.ForeColor = Color.Black
