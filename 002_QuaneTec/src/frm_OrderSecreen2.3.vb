@@ -71,9 +71,9 @@ Partial Public Class frm_OrderSecreen2
 
             If ds.Tables(0).Rows.Count > 0 Then
                 If DirectCast(Me.TableLayoutPanel1.Controls(GroupName).Controls(DataGviewName), DataGridView).Tag = 0 Then
-                    ExecuteUpdateQuery("INSERT INTO ScreensTransactions (ScreenNo, TransactionType, TransactionDate, Invoice_No, IsTable,TableNo) VALUES (1,1,@NowDate," &
+                    ExecuteUpdateQuery("INSERT INTO ScreensTransactions (ScreenNo, TransactionType, TransactionDate, Invoice_No, IsTable,TableNo) VALUES (2,1,@NowDate," &
                                        DirectCast(Me.TableLayoutPanel1.Controls(GroupName).Controls(LblInvNo), Label).Tag & ",0,0)", True)
-                    ExecuteUpdateQuery("UPDATE MasterInvoice SET ReturnToOrderScreen1 = 0 WHERE (Invoice_No = " & DirectCast(Me.TableLayoutPanel1.Controls(GroupName).Controls(LblInvNo), Label).Tag & ")", False)
+                    ExecuteUpdateQuery("UPDATE MasterInvoice SET ReturnToOrderScreen2 = 0 WHERE (Invoice_No = " & DirectCast(Me.TableLayoutPanel1.Controls(GroupName).Controls(LblInvNo), Label).Tag & ")", False)
                 Else
                     Dim str As String = DirectCast(Me.TableLayoutPanel1.Controls(GroupName).Controls(LblPartyName), Label).Text
 
@@ -91,8 +91,8 @@ Partial Public Class frm_OrderSecreen2
                         str1 = str1.Substring(0, str1.Length - 5)
                     End If
 
-                    ExecuteUpdateQuery("INSERT INTO ScreensTransactions (ScreenNo, TransactionType, TransactionDate, Invoice_No, IsTable,TableNo) VALUES (1,1,@NowDate," & DirectCast(Me.TableLayoutPanel1.Controls(GroupName).Controls(LblInvNo), Label).Tag & ",1," & str1 & ")", True)
-                    ExecuteUpdateQuery("UPDATE TempSlaveTable SET ReturnToOrderScreen1 = 0 WHERE (order_no = " & DirectCast(Me.TableLayoutPanel1.Controls(GroupName).Controls(LblInvNo), Label).Tag & " AND Table_No = " & str1 & ")", False)
+                    ExecuteUpdateQuery("INSERT INTO ScreensTransactions (ScreenNo, TransactionType, TransactionDate, Invoice_No, IsTable,TableNo) VALUES (2,1,@NowDate," & DirectCast(Me.TableLayoutPanel1.Controls(GroupName).Controls(LblInvNo), Label).Tag & ",1," & str1 & ")", True)
+                    ExecuteUpdateQuery("UPDATE TempSlaveTable SET ReturnToOrderScreen2 = 0 WHERE (order_no = " & DirectCast(Me.TableLayoutPanel1.Controls(GroupName).Controls(LblInvNo), Label).Tag & " AND Table_No = " & str1 & ")", False)
                 End If
                 mintPageSize = Integer.Parse(8)
                 btnExecute_Click()
