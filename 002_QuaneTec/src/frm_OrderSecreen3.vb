@@ -120,10 +120,15 @@ Public Class frm_OrderSecreen3
 
             ' الحصول على اللوحة في الصف المحدد
             If indexPanel > panels.Count Then
-                ' indexPanel cycles 1 to N over the panels. With five panels the sixth call goes
-                ' back to the first panel, whether or not it is still showing an order.
+                ' indexPanel cycles 1 to N over the panels, skipping panels that still show an
+                ' order; if every panel is showing one, the cycled panel is used.
                 indexPanel = 1
             End If
+            For attempt As Integer = 1 To panels.Count
+                If Not panels(indexPanel - 1).Visible Then Exit For
+                indexPanel += 1
+                If indexPanel > panels.Count Then indexPanel = 1
+            Next
             panelOrder = panels(indexPanel - 1)
         Catch ex As Exception
             Debug.Print(ex.Message)
@@ -267,8 +272,8 @@ Public Class frm_OrderSecreen3
         newIndex = 0
         Dim remainingPanels As New List(Of Panel)()
 
-        ' This second pass reassigns columns in tableLayout.Controls order, so the final columns
-        ' follow that order rather than the sort above.
+        ' This second pass collects the visible panels again and keeps the column order set
+        ' above.
         For Each Item As Control In tableLayout.Controls
             If TypeOf Item Is Panel Then
                 Dim Pnl As Panel = CType(Item, Panel)
@@ -278,6 +283,7 @@ Public Class frm_OrderSecreen3
             End If
         Next
 
+        remainingPanels = remainingPanels.OrderBy(Function(p) tableLayout.GetColumn(p)).ToList()
         For Each Pnl In remainingPanels
             tableLayout.SetColumn(Pnl, newIndex)
             newIndex += 1 ' زيادة الموضع
@@ -407,13 +413,13 @@ Public Class frm_OrderSecreen3
                                 dgv.DefaultCellStyle.Alignment = DataGridViewContentAlignment.TopLeft
 
                                 ' Keys are product descriptions with " - " turned into line
-                                ' breaks, so two rows with the same description collapse into one
-                                ' entry and the later quantity wins.
+                                ' breaks, so rows with the same description share one entry
+                                ' holding their total quantity.
                                 Dim currentItemsNew As New Dictionary(Of String, Integer)
                                 For Each innerRow As DataRow In dtTable.Rows
                                     Dim productDesc As String = innerRow("Ptoducts_Desc").ToString().Replace(" - ", Environment.NewLine)
                                     Dim qty As Integer = Convert.ToInt32(innerRow("Qty"))
-                                    currentItemsNew(productDesc) = qty
+                                    currentItemsNew(productDesc) = If(currentItemsNew.ContainsKey(productDesc), currentItemsNew(productDesc), 0) + qty
                                 Next
 
                                 ' استرجاع العناصر السابقة
@@ -533,7 +539,7 @@ Public Class frm_OrderSecreen3
                         For Each innerRow As DataRow In dtTable.Rows
                             Dim productDesc As String = innerRow("Ptoducts_Desc").ToString().Replace(" - ", Environment.NewLine)
                             Dim qty As Integer = Convert.ToInt32(innerRow("Qty"))
-                            currentItemsNew(productDesc) = qty
+                            currentItemsNew(productDesc) = If(currentItemsNew.ContainsKey(productDesc), currentItemsNew(productDesc), 0) + qty
                         Next
                         ' The snapshot is stored even if creating the panel failed, so the next
                         ' poll compares against these items.
