@@ -79,7 +79,7 @@ Partial Public Class frm_OrderSecreen4X
         End If
 
 
-        If ds.Tables(0).Rows.Count > 0 Then
+        If ds.Tables.Count > 0 AndAlso ds.Tables(0).Rows.Count > 0 Then
 
             For i As Integer = 0 To ds.Tables(0).Rows.Count - 1
                 ' Any exception for one order is swallowed and the loop continues with the next
