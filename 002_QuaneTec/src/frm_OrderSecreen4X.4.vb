@@ -94,11 +94,11 @@ Partial Public Class frm_OrderSecreen4X
 
 
                         If ds2.Tables(0).Rows.Count > 0 Then
-                            ' The loop bound is inclusive, so it deletes Count - MaxViewRow -
-                            ' RowCount + 1 rows from the front. With 20 rows, MaxViewRow 8 and 5
-                            ' grid rows, rows 0 to 7 go, which is 8 rows.
+                            ' The loop deletes Count - MaxViewRow - RowCount rows from the front.
+                            ' With 20 rows, MaxViewRow 8 and 5 grid rows, rows 0 to 6 go, which
+                            ' is 7 rows.
                             If ds2.Tables(0).Rows.Count - MaxViewRow - dgvOrderNo1.RowCount > 0 Then
-                                For ir As Integer = 0 To ds2.Tables(0).Rows.Count - MaxViewRow - dgvOrderNo1.RowCount
+                                For ir As Integer = 0 To ds2.Tables(0).Rows.Count - MaxViewRow - dgvOrderNo1.RowCount - 1
                                     ds2.Tables(0).Rows(ir).Delete()
                                 Next
                             End If
@@ -128,8 +128,7 @@ Partial Public Class frm_OrderSecreen4X
     End Sub
     ''' <summary>
     ''' Returns how many orders in the FromDate..ToDate window have ReturnToOrderScreen4 = 1.
-    ''' WithTable picks the table-aware or table-free source. Query errors are swallowed, and the
-    ''' count is then read from ds2 as it stands.
+    ''' WithTable picks the table-aware or table-free source. A failed query counts 0.
     ''' </summary>
     Private Function getCount() As Integer
         Try
@@ -139,10 +138,10 @@ Partial Public Class frm_OrderSecreen4X
                 ExecuteSlaveQuery("SELECT Invoice_No FROM GetScreenOrder4WithOutTables (0,@FromDate ,@ToDate) WHERE ReturnToOrderScreen4 = 1 ORDER BY Sell_Time DESC", True)
             End If
         Catch ex As Exception
-
+            Return 0
         End Try
         getCount = 0
-        getCount = ds2.Tables(0).Rows.Count
+        If ds2.Tables.Count > 0 Then getCount = ds2.Tables(0).Rows.Count
     End Function
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
 
