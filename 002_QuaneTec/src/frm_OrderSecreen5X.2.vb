@@ -116,10 +116,10 @@ Partial Public Class frm_OrderSecreen5X
                                 CType(Me.TableLayoutPanel1.Controls(GroupBox).Controls(lblOrderNo), Label).BackColor = Color.LightBlue
                                 CType(Me.TableLayoutPanel1.Controls(GroupBox).Controls(LblCustName), Label).BackColor = Color.LightBlue
                                 CustName = ds.Tables(0).Rows(i).Item("Cust_Name").ToString & " "
-                                ' Values above 100 lose their ten-thousands part from the end. For
-                                ' example, 20037 \ 10000 = 2, so 20035 is shown. Values of 100 or
+                                ' Values above 100 have their ten-thousands prefix removed. For
+                                ' example, 20037 Mod 10000 = 37, so 37 is shown. Values of 100 or
                                 ' less are shown as stored.
-                                Me.TableLayoutPanel1.Controls(GroupBox).Controls(lblOrderNo).Text = IIf(Val(ds.Tables(0).Rows(i)(5).ToString) > 100, Val(ds.Tables(0).Rows(i)(5).ToString) - Val(ds.Tables(0).Rows(i)(5).ToString) \ 10000, ds.Tables(0).Rows(i)(5).ToString)
+                                Me.TableLayoutPanel1.Controls(GroupBox).Controls(lblOrderNo).Text = IIf(Val(ds.Tables(0).Rows(i)(5).ToString) > 100, Val(ds.Tables(0).Rows(i)(5).ToString) Mod 10000, ds.Tables(0).Rows(i)(5).ToString)
                                 Me.TableLayoutPanel1.Controls(GroupBox).Controls(lblOrderNo).Tag = ds.Tables(0).Rows(i)(0).ToString
                             Case "3"   'Take Away
                                 CType(Me.TableLayoutPanel1.Controls(GroupBox).Controls(PictureBox), PictureBox).BackgroundImage = My.Resources.TA
@@ -131,7 +131,7 @@ Partial Public Class frm_OrderSecreen5X
                                 ' 3. The order number label is left blank.
                                 If ds.Tables(0).Rows(i)(4).ToString = "0" Then
                                     CustName = ds.Tables(0).Rows(i).Item("Cust_Name").ToString & " "
-                                    Me.TableLayoutPanel1.Controls(GroupBox).Controls(lblOrderNo).Text = IIf(Val(ds.Tables(0).Rows(i)(5).ToString) > 100, Val(ds.Tables(0).Rows(i)(5).ToString) - Val(ds.Tables(0).Rows(i)(5).ToString) \ 10000, ds.Tables(0).Rows(i)(5).ToString)
+                                    Me.TableLayoutPanel1.Controls(GroupBox).Controls(lblOrderNo).Text = IIf(Val(ds.Tables(0).Rows(i)(5).ToString) > 100, Val(ds.Tables(0).Rows(i)(5).ToString) Mod 10000, ds.Tables(0).Rows(i)(5).ToString)
                                     Me.TableLayoutPanel1.Controls(GroupBox).Controls(lblOrderNo).Tag = ds.Tables(0).Rows(i)(0).ToString
                                 Else
                                     If ds.Tables(0).Rows(i).Item("StatusType").ToString = 2 Then
@@ -161,21 +161,21 @@ Partial Public Class frm_OrderSecreen5X
                                 CType(Me.TableLayoutPanel1.Controls(GroupBox).Controls(lblOrderNo), Label).BackColor = Color.LimeGreen
                                 CType(Me.TableLayoutPanel1.Controls(GroupBox).Controls(LblCustName), Label).BackColor = Color.LimeGreen
                                 CustName = ds.Tables(0).Rows(i).Item("Cust_Name").ToString & " "
-                                Me.TableLayoutPanel1.Controls(GroupBox).Controls(lblOrderNo).Text = IIf(Val(ds.Tables(0).Rows(i)(5).ToString) > 100, Val(ds.Tables(0).Rows(i)(5).ToString) - Val(ds.Tables(0).Rows(i)(5).ToString) \ 10000, ds.Tables(0).Rows(i)(5).ToString)
+                                Me.TableLayoutPanel1.Controls(GroupBox).Controls(lblOrderNo).Text = IIf(Val(ds.Tables(0).Rows(i)(5).ToString) > 100, Val(ds.Tables(0).Rows(i)(5).ToString) Mod 10000, ds.Tables(0).Rows(i)(5).ToString)
                                 Me.TableLayoutPanel1.Controls(GroupBox).Controls(lblOrderNo).Tag = ds.Tables(0).Rows(i)(0).ToString
                             Case "4"   'Time Attendance
                                 CType(Me.TableLayoutPanel1.Controls(GroupBox).Controls(PictureBox), PictureBox).BackgroundImage = My.Resources.Time_attendance
                                 CType(Me.TableLayoutPanel1.Controls(GroupBox).Controls(lblOrderNo), Label).BackColor = Color.Orange
                                 CType(Me.TableLayoutPanel1.Controls(GroupBox).Controls(LblCustName), Label).BackColor = Color.Orange
                                 CustName = ds.Tables(0).Rows(i).Item("Cust_Name").ToString & " "
-                                Me.TableLayoutPanel1.Controls(GroupBox).Controls(lblOrderNo).Text = IIf(Val(ds.Tables(0).Rows(i)(5).ToString) > 100, Val(ds.Tables(0).Rows(i)(5).ToString) - Val(ds.Tables(0).Rows(i)(5).ToString) \ 10000, ds.Tables(0).Rows(i)(5).ToString)
+                                Me.TableLayoutPanel1.Controls(GroupBox).Controls(lblOrderNo).Text = IIf(Val(ds.Tables(0).Rows(i)(5).ToString) > 100, Val(ds.Tables(0).Rows(i)(5).ToString) Mod 10000, ds.Tables(0).Rows(i)(5).ToString)
                                 Me.TableLayoutPanel1.Controls(GroupBox).Controls(lblOrderNo).Tag = ds.Tables(0).Rows(i)(0).ToString
                             Case "5"   'Take Away
                                 CType(Me.TableLayoutPanel1.Controls(GroupBox).Controls(PictureBox), PictureBox).BackgroundImage = My.Resources.TW
                                 CType(Me.TableLayoutPanel1.Controls(GroupBox).Controls(lblOrderNo), Label).BackColor = Color.LightBlue
                                 CType(Me.TableLayoutPanel1.Controls(GroupBox).Controls(LblCustName), Label).BackColor = Color.LightBlue
                                 CustName = stSettings.HoldSymbol & " * " & ds.Tables(0).Rows(i).Item("Cust_Name").ToString & " "
-                                Me.TableLayoutPanel1.Controls(GroupBox).Controls(lblOrderNo).Text = IIf(Val(ds.Tables(0).Rows(i)(5).ToString) > 100, Val(ds.Tables(0).Rows(i)(5).ToString) - Val(ds.Tables(0).Rows(i)(5).ToString) \ 10000, ds.Tables(0).Rows(i)(5).ToString)
+                                Me.TableLayoutPanel1.Controls(GroupBox).Controls(lblOrderNo).Text = IIf(Val(ds.Tables(0).Rows(i)(5).ToString) > 100, Val(ds.Tables(0).Rows(i)(5).ToString) Mod 10000, ds.Tables(0).Rows(i)(5).ToString)
                                 Me.TableLayoutPanel1.Controls(GroupBox).Controls(lblOrderNo).Tag = ds.Tables(0).Rows(i)(0).ToString
                         End Select
 
@@ -215,8 +215,8 @@ Partial Public Class frm_OrderSecreen5X
         End If
     End Sub
     Private Sub ExecuteQuery(ByVal PrvStr As String, ByVal WithParameter As Boolean)
-        ' ds is replaced before the Try. After a failed query it holds no tables instead of the
-        ' previous result.
+        ' ds is replaced before the Try. After a failed query it holds one empty table instead of
+        ' the previous result.
         ds = New DataSet 'For Dependency only 
         Try
             ' Create the connection.
@@ -242,6 +242,7 @@ Partial Public Class frm_OrderSecreen5X
             command.Dispose()      'command is disposable 
             connection.Dispose()   'when task finished    
         Catch ex As Exception
+            If ds.Tables.Count = 0 Then ds.Tables.Add("Table")
         End Try
     End Sub
     Private Sub ExecuteSlaveQuery(ByVal PrvStr As String, ByVal WithParameter As Boolean, Optional ByVal InvNo As Object = Nothing, Optional ByVal TableNo As Object = Nothing)
