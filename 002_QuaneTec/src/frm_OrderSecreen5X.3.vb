@@ -62,14 +62,14 @@ Partial Public Class frm_OrderSecreen5X
             Next
 
             If CType(TableLayoutPanel1.Controls.Item(strGbxOrderNo).Controls(strDgvOrderNo), DataGridView).DisplayedRowCount(False) < CType(TableLayoutPanel1.Controls.Item(strGbxOrderNo).Controls(strDgvOrderNo), DataGridView).RowCount Then
-                ' DisplayedRowCount is also the index of the first hidden row, so paging happens
-                ' only when that row is not the last one. Example: 5 shown of 8 pages forward, but
-                ' 5 shown of 6 falls through to marking the order served.
-                If CType(TableLayoutPanel1.Controls.Item(strGbxOrderNo).Controls(strDgvOrderNo), DataGridView).Rows(CType(TableLayoutPanel1.Controls.Item(strGbxOrderNo).Controls(strDgvOrderNo), DataGridView).DisplayedRowCount(False)).Index <> CType(TableLayoutPanel1.Controls.Item(strGbxOrderNo).Controls(strDgvOrderNo), DataGridView).Rows(CType(TableLayoutPanel1.Controls.Item(strGbxOrderNo).Controls(strDgvOrderNo), DataGridView).RowCount - 1).Index Then
+                ' DisplayedRowCount - 1 is the index of the last displayed row, so paging happens
+                ' while that row is not the last one. Example: 5 shown of 8 pages forward, and so
+                ' does 5 shown of 6.
+                If CType(TableLayoutPanel1.Controls.Item(strGbxOrderNo).Controls(strDgvOrderNo), DataGridView).Rows(CType(TableLayoutPanel1.Controls.Item(strGbxOrderNo).Controls(strDgvOrderNo), DataGridView).DisplayedRowCount(False) - 1).Index <> CType(TableLayoutPanel1.Controls.Item(strGbxOrderNo).Controls(strDgvOrderNo), DataGridView).Rows(CType(TableLayoutPanel1.Controls.Item(strGbxOrderNo).Controls(strDgvOrderNo), DataGridView).RowCount - 1).Index Then
                     MaxViewRow = CType(TableLayoutPanel1.Controls.Item(strGbxOrderNo).Controls(strDgvOrderNo), DataGridView).DisplayedRowCount(False)
                     ' Cell 2 is IndexRow, the third column of both item queries. The next page is
                     ' queried for IndexRow values above this one.
-                    Dim LastIndexRow As Integer = CType(TableLayoutPanel1.Controls.Item(strGbxOrderNo).Controls(strDgvOrderNo), DataGridView).Rows(CType(TableLayoutPanel1.Controls.Item(strGbxOrderNo).Controls(strDgvOrderNo), DataGridView).DisplayedRowCount(False)).Cells(2).Value
+                    Dim LastIndexRow As Integer = CType(TableLayoutPanel1.Controls.Item(strGbxOrderNo).Controls(strDgvOrderNo), DataGridView).Rows(CType(TableLayoutPanel1.Controls.Item(strGbxOrderNo).Controls(strDgvOrderNo), DataGridView).DisplayedRowCount(False) - 1).Cells(2).Value
                     ' Grid Tag 0 marks an invoice order, read from SlaveInv by Inv_No. Any other
                     ' value marks a table order, read from TempSlaveTable by table and order
                     ' number.
@@ -211,9 +211,9 @@ Partial Public Class frm_OrderSecreen5X
                     If ds2.Tables(0).Rows.Count > 0 Then
                         ' Rows before the page being returned to are deleted from the reloaded
                         ' table. Example: 20 items, MaxViewRow 8 and 5 rows in the grid give 20 -
-                        ' 8 - 5 = 7, so the loop runs for i = 0 to 7, which is eight deletions.
+                        ' 8 - 5 = 7, so the loop runs for i = 0 to 6, which is seven deletions.
                         If ds2.Tables(0).Rows.Count - MaxViewRow - CType(TableLayoutPanel1.Controls.Item(strGbxOrderNo).Controls(strDgvOrderNo), DataGridView).RowCount > 0 Then
-                            For i As Integer = 0 To ds2.Tables(0).Rows.Count - MaxViewRow - CType(TableLayoutPanel1.Controls.Item(strGbxOrderNo).Controls(strDgvOrderNo), DataGridView).RowCount
+                            For i As Integer = 0 To ds2.Tables(0).Rows.Count - MaxViewRow - CType(TableLayoutPanel1.Controls.Item(strGbxOrderNo).Controls(strDgvOrderNo), DataGridView).RowCount - 1
                                 ds2.Tables(0).Rows(i).Delete()
                             Next
                         End If
@@ -235,13 +235,13 @@ Partial Public Class frm_OrderSecreen5X
                         ' IsTable is read as text, so CType converts "True"/"False", or numeric
                         ' text, back to Boolean.
                         If CType(ds3.Tables(0).Rows(0).Item("IsTable").ToString, Boolean) = False Then
-                            ExecuteUpdateQuery("DELETE ScreensTransactions WHERE Invoice_No = " & ds3.Tables(0).Rows(0).Item("Invoice_No").ToString & "", False)
+                            ExecuteUpdateQuery("DELETE ScreensTransactions WHERE ScreenNo = 5 AND IsTable = 0 AND Invoice_No = " & ds3.Tables(0).Rows(0).Item("Invoice_No").ToString & "", False)
                             ExecuteUpdateQuery("UPDATE MasterInvoice SET ReturnToOrderScreen5 = 1 WHERE (Invoice_No = " & ds3.Tables(0).Rows(0).Item("Invoice_No").ToString & ")", False)
                         Else
-                            ' A table recall deletes every transaction with that TableNo. An
-                            ' invoice recall deletes every one with that Invoice_No, not only the
-                            ' newest row.
-                            ExecuteUpdateQuery("DELETE ScreensTransactions WHERE TableNo = " & ds3.Tables(0).Rows(0).Item("TableNo").ToString & "", False)
+                            ' A table recall deletes the screen-5 table transactions for that
+                            ' TableNo and order. An invoice recall deletes the screen-5 invoice
+                            ' ones with that Invoice_No, not only the newest row.
+                            ExecuteUpdateQuery("DELETE ScreensTransactions WHERE ScreenNo = 5 AND IsTable = 1 AND Invoice_No = " & ds3.Tables(0).Rows(0).Item("Invoice_No").ToString & " AND TableNo = " & ds3.Tables(0).Rows(0).Item("TableNo").ToString & "", False)
                             ExecuteUpdateQuery("UPDATE TempSlaveTable SET ReturnToOrderScreen5 = 1 WHERE (order_no = " & ds3.Tables(0).Rows(0).Item("Invoice_No").ToString & " AND Table_No = " & ds3.Tables(0).Rows(0).Item("TableNo").ToString & ")", False)
                         End If
                     End If
@@ -253,10 +253,10 @@ Partial Public Class frm_OrderSecreen5X
                 ExecuteSelectQuery("SELECT Top(1) * FROM ScreensTransactions WHERE ScreenNo = 5 ORDER BY TransactionDate DESC")
                 If ds3.Tables(0).Rows.Count > 0 Then
                     If CType(ds3.Tables(0).Rows(0).Item("IsTable").ToString, Boolean) = False Then
-                        ExecuteUpdateQuery("DELETE ScreensTransactions WHERE Invoice_No = " & ds3.Tables(0).Rows(0).Item("Invoice_No").ToString & "", False)
+                        ExecuteUpdateQuery("DELETE ScreensTransactions WHERE ScreenNo = 5 AND IsTable = 0 AND Invoice_No = " & ds3.Tables(0).Rows(0).Item("Invoice_No").ToString & "", False)
                         ExecuteUpdateQuery("UPDATE MasterInvoice SET ReturnToOrderScreen5 = 1 WHERE (Invoice_No = " & ds3.Tables(0).Rows(0).Item("Invoice_No").ToString & ")", False)
                     Else
-                        ExecuteUpdateQuery("DELETE ScreensTransactions WHERE TableNo = " & ds3.Tables(0).Rows(0).Item("TableNo").ToString & "", False)
+                        ExecuteUpdateQuery("DELETE ScreensTransactions WHERE ScreenNo = 5 AND IsTable = 1 AND Invoice_No = " & ds3.Tables(0).Rows(0).Item("Invoice_No").ToString & " AND TableNo = " & ds3.Tables(0).Rows(0).Item("TableNo").ToString & "", False)
                         ExecuteUpdateQuery("UPDATE TempSlaveTable SET ReturnToOrderScreen5 = 1 WHERE (order_no = " & ds3.Tables(0).Rows(0).Item("Invoice_No").ToString & " AND Table_No = " & ds3.Tables(0).Rows(0).Item("TableNo").ToString & ")", False)
                     End If
                     btnExecute_Click()
@@ -265,10 +265,10 @@ Partial Public Class frm_OrderSecreen5X
                     ExecuteSelectQuery("SELECT Top(1) * FROM ScreensTransactions WHERE ScreenNo = 5 ORDER BY TransactionDate DESC")
                     If ds3.Tables(0).Rows.Count > 0 Then
                         If CType(ds3.Tables(0).Rows(0).Item("IsTable").ToString, Boolean) = False Then
-                            ExecuteUpdateQuery("DELETE ScreensTransactions WHERE Invoice_No = " & ds3.Tables(0).Rows(0).Item("Invoice_No").ToString & "", False)
+                            ExecuteUpdateQuery("DELETE ScreensTransactions WHERE ScreenNo = 5 AND IsTable = 0 AND Invoice_No = " & ds3.Tables(0).Rows(0).Item("Invoice_No").ToString & "", False)
                             ExecuteUpdateQuery("UPDATE MasterInvoice SET ReturnToOrderScreen5 = 1 WHERE (Invoice_No = " & ds3.Tables(0).Rows(0).Item("Invoice_No").ToString & ")", False)
                         Else
-                            ExecuteUpdateQuery("DELETE ScreensTransactions WHERE TableNo = " & ds3.Tables(0).Rows(0).Item("TableNo").ToString & "", False)
+                            ExecuteUpdateQuery("DELETE ScreensTransactions WHERE ScreenNo = 5 AND IsTable = 1 AND Invoice_No = " & ds3.Tables(0).Rows(0).Item("Invoice_No").ToString & " AND TableNo = " & ds3.Tables(0).Rows(0).Item("TableNo").ToString & "", False)
                             ExecuteUpdateQuery("UPDATE TempSlaveTable SET ReturnToOrderScreen5 = 1 WHERE (order_no = " & ds3.Tables(0).Rows(0).Item("Invoice_No").ToString & " AND Table_No = " & ds3.Tables(0).Rows(0).Item("TableNo").ToString & ")", False)
                         End If
                     End If
