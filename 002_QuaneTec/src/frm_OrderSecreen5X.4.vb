@@ -92,10 +92,10 @@ Partial Public Class frm_OrderSecreen5X
 
                         If ds2.Tables(0).Rows.Count > 0 Then
                             If ds2.Tables(0).Rows.Count - MaxViewRow - dgvOrderNo1.RowCount > 0 Then
-                                ' The bound is inclusive, so one more row than the difference is
+                                ' The bound stops one short, so exactly the difference is
                                 ' deleted. With 12 items, MaxViewRow 8 and 2 rows shown, 12 - 8 -
-                                ' 2 = 2, so rows 0 to 2 are deleted.
-                                For j As Integer = 0 To ds2.Tables(0).Rows.Count - MaxViewRow - dgvOrderNo1.RowCount
+                                ' 2 = 2, so rows 0 and 1 are deleted.
+                                For j As Integer = 0 To ds2.Tables(0).Rows.Count - MaxViewRow - dgvOrderNo1.RowCount - 1
                                     ds2.Tables(0).Rows(j).Delete()
                                 Next
                             End If
