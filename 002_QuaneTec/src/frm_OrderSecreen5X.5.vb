@@ -85,12 +85,17 @@ Partial Public Class frm_OrderSecreen5X
         If DirectCast(TableLayoutPanel1.Controls.Item(gbxOrderNo).Controls(dgvOrderNo), DataGridView).DisplayedRowCount(False) < DirectCast(TableLayoutPanel1.Controls.Item(gbxOrderNo).Controls(dgvOrderNo), DataGridView).RowCount AndAlso DirectCast(TableLayoutPanel1.Controls.Item(gbxOrderNo).Controls(dgvOrderNo), DataGridView).Rows(DirectCast(TableLayoutPanel1.Controls.Item(gbxOrderNo).Controls(dgvOrderNo), DataGridView).DisplayedRowCount(False)).Index <> DirectCast(TableLayoutPanel1.Controls.Item(gbxOrderNo).Controls(dgvOrderNo), DataGridView).Rows(DirectCast(TableLayoutPanel1.Controls.Item(gbxOrderNo).Controls(dgvOrderNo), DataGridView).RowCount - 1).Index Then
             MaxViewRow = DirectCast(TableLayoutPanel1.Controls.Item(gbxOrderNo).Controls(dgvOrderNo), DataGridView).DisplayedRowCount(False)
             ' Cells(2) is IndexRow, the third column of the queries below. The next page takes
-            ' rows whose IndexRow is greater than that of the first row not fully shown.
+            ' the rows from the first one not fully shown to the last one in the grid.
             Dim MaxViewRowIndex As Integer = CInt(DirectCast(TableLayoutPanel1.Controls.Item(gbxOrderNo).Controls(dgvOrderNo), DataGridView).Rows(DirectCast(TableLayoutPanel1.Controls.Item(gbxOrderNo).Controls(dgvOrderNo), DataGridView).DisplayedRowCount(False)).Cells(2).Value)
+            Dim UnseenRows As New System.Collections.Generic.List(Of String)
+            For RowNo As Integer = DirectCast(TableLayoutPanel1.Controls.Item(gbxOrderNo).Controls(dgvOrderNo), DataGridView).DisplayedRowCount(False) To DirectCast(TableLayoutPanel1.Controls.Item(gbxOrderNo).Controls(dgvOrderNo), DataGridView).RowCount - 1
+                UnseenRows.Add(CLng(DirectCast(TableLayoutPanel1.Controls.Item(gbxOrderNo).Controls(dgvOrderNo), DataGridView).Rows(RowNo).Cells(2).Value).ToString())
+            Next
+            Dim UnseenIndexRows As String = String.Join(",", UnseenRows)
             ' A grid Tag of 0 marks an invoice order in SlaveInv. Any other value marks a table
             ' order in TempSlaveTable, keyed by table and order number.
             If DirectCast(TableLayoutPanel1.Controls.Item(gbxOrderNo).Controls(dgvOrderNo), DataGridView).Tag = 0 Then
-                ExecuteSlaveQuery("SELECT SlaveInv.Ptoducts_Desc, SlaveInv.Qty,IndexRow FROM SlaveInv INNER JOIN SubCategories ON SlaveInv.Sub_Cat_ID = SubCategories.Sub_Cat_ID LEFT OUTER JOIN Screens ON SubCategories.Secondary_Printer = Screens.ScreenNo WHERE (Screens.ScreenNo = 1) AND Inv_No = " & CLng(DirectCast(TableLayoutPanel1.Controls.Item(gbxOrderNo).Controls(lblOrderNo), Label).Tag) & " AND IndexRow > " & MaxViewRowIndex & " ORDER BY SubCategories.Sub_Cat_ID ", False)
+                ExecuteSlaveQuery("SELECT SlaveInv.Ptoducts_Desc, SlaveInv.Qty,IndexRow FROM SlaveInv INNER JOIN SubCategories ON SlaveInv.Sub_Cat_ID = SubCategories.Sub_Cat_ID LEFT OUTER JOIN Screens ON SubCategories.Secondary_Printer = Screens.ScreenNo WHERE (Screens.ScreenNo = 1) AND Inv_No = " & CLng(DirectCast(TableLayoutPanel1.Controls.Item(gbxOrderNo).Controls(lblOrderNo), Label).Tag) & " AND IndexRow IN (" & UnseenIndexRows & ") ORDER BY SubCategories.Sub_Cat_ID ", False)
             Else
                 Dim InvStr As String = DirectCast(TableLayoutPanel1.Controls.Item(gbxOrderNo).Controls(lblCustName), Label).Text
                 Dim TableNo As String
@@ -102,7 +107,10 @@ Partial Public Class frm_OrderSecreen5X
                 If Not IsNumeric(TableNo.Trim) Then
                     TableNo = TableNo.Substring(0, TableNo.Length - 5)
                 End If
-                ExecuteSlaveQuery("SELECT TempSlaveTable.Ptoducts_Desc, TempSlaveTable.Qty,TempSlaveTable.IndexRow FROM TempSlaveTable INNER JOIN SubCategories ON TempSlaveTable.Sub_Cat_ID = SubCategories.Sub_Cat_ID LEFT OUTER JOIN Screens ON SubCategories.Secondary_Printer = Screens.ScreenNo WHERE (Screens.ScreenNo = 1) AND TempSlaveTable.Table_No = " & CLng(TableNo) & " AND TempSlaveTable.Order_No = " & CLng(DirectCast(TableLayoutPanel1.Controls.Item(gbxOrderNo).Controls(lblOrderNo), Label).Tag) & " AND IndexRow > " & MaxViewRowIndex & " ORDER BY SubCategories.Sub_Cat_ID ", False)
+                If Not IsNumeric(TableNo.Trim) Then
+                    TableNo = TableNo.Substring(0, TableNo.Length - 5)
+                End If
+                ExecuteSlaveQuery("SELECT TempSlaveTable.Ptoducts_Desc, TempSlaveTable.Qty,TempSlaveTable.IndexRow FROM TempSlaveTable INNER JOIN SubCategories ON TempSlaveTable.Sub_Cat_ID = SubCategories.Sub_Cat_ID LEFT OUTER JOIN Screens ON SubCategories.Secondary_Printer = Screens.ScreenNo WHERE (Screens.ScreenNo = 1) AND TempSlaveTable.Table_No = " & CLng(TableNo) & " AND TempSlaveTable.Order_No = " & CLng(DirectCast(TableLayoutPanel1.Controls.Item(gbxOrderNo).Controls(lblOrderNo), Label).Tag) & " AND IndexRow IN (" & UnseenIndexRows & ") ORDER BY SubCategories.Sub_Cat_ID ", False)
 
             End If
 
