@@ -39,14 +39,14 @@ Partial Public Class frm_OrderSecreen6X
                 MaxViewRow = CType(TableLayoutPanel1.Controls(CurrentGbxName).Controls(CurrentDgvOrderNo), DataGridView).DisplayedRowCount(False)
                 Dim LasrViewIndex As Integer = CType(CType(TableLayoutPanel1.Controls(CurrentGbxName).Controls(CurrentDgvOrderNo), DataGridView).Rows(CType(TableLayoutPanel1.Controls(CurrentGbxName).Controls(CurrentDgvOrderNo), DataGridView).DisplayedRowCount(False)).Cells(2).Value, Integer)
                 If CType(TableLayoutPanel1.Controls(CurrentGbxName).Controls(CurrentDgvOrderNo), DataGridView).Tag = 0 Then
-                    ExecuteSlaveQuery("SELECT SlaveInv.Ptoducts_Desc, SlaveInv.Qty,IndexRow FROM SlaveInv INNER JOIN SubCategories ON SlaveInv.Sub_Cat_ID = SubCategories.Sub_Cat_ID LEFT OUTER JOIN Screens ON SubCategories.Secondary_Printer = Screens.ScreenNo WHERE (Screens.ScreenNo = 6) AND Inv_No = " & CType(TableLayoutPanel1.Controls(CurrentGbxName).Controls(CurrentLblOrderNo), Label).Tag & " AND IndexRow > " & LasrViewIndex & " ORDER BY SubCategories.Sub_Cat_ID ", False)
+                    ExecuteSlaveQuery("SELECT SlaveInv.Ptoducts_Desc, SlaveInv.Qty,IndexRow FROM SlaveInv INNER JOIN SubCategories ON SlaveInv.Sub_Cat_ID = SubCategories.Sub_Cat_ID LEFT OUTER JOIN Screens ON SubCategories.Secondary_Printer = Screens.ScreenNo WHERE (Screens.ScreenNo = 6) AND Inv_No = " & CType(TableLayoutPanel1.Controls(CurrentGbxName).Controls(CurrentLblOrderNo), Label).Tag & " AND IndexRow >= " & LasrViewIndex & " ORDER BY SubCategories.Sub_Cat_ID ", False)
                 Else
                     Dim LabelStr As String = CType(TableLayoutPanel1.Controls(CurrentGbxName).Controls(CurrentLblCustName), Label).Text
                     Dim LabelText As String = LabelStr.Substring(5, LabelStr.Length - 5)
                     If Not IsNumeric(LabelText.Trim) Then
                         LabelText = LabelText.Substring(0, LabelText.Length - 5)
                     End If
-                    ExecuteSlaveQuery("SELECT TempSlaveTable.Ptoducts_Desc, TempSlaveTable.Qty,TempSlaveTable.IndexRow FROM TempSlaveTable INNER JOIN SubCategories ON TempSlaveTable.Sub_Cat_ID = SubCategories.Sub_Cat_ID LEFT OUTER JOIN Screens ON SubCategories.Secondary_Printer = Screens.ScreenNo WHERE (Screens.ScreenNo = 6) AND TempSlaveTable.Table_No = " & LabelText & " AND TempSlaveTable.Order_No = " & CType(TableLayoutPanel1.Controls(CurrentGbxName).Controls(CurrentLblOrderNo), Label).Tag & " AND IndexRow > " & LasrViewIndex & " ORDER BY SubCategories.Sub_Cat_ID ", False)
+                    ExecuteSlaveQuery("SELECT TempSlaveTable.Ptoducts_Desc, TempSlaveTable.Qty,TempSlaveTable.IndexRow FROM TempSlaveTable INNER JOIN SubCategories ON TempSlaveTable.Sub_Cat_ID = SubCategories.Sub_Cat_ID LEFT OUTER JOIN Screens ON SubCategories.Secondary_Printer = Screens.ScreenNo WHERE (Screens.ScreenNo = 6) AND TempSlaveTable.Table_No = " & LabelText & " AND TempSlaveTable.Order_No = " & CType(TableLayoutPanel1.Controls(CurrentGbxName).Controls(CurrentLblOrderNo), Label).Tag & " AND IndexRow >= " & LasrViewIndex & " ORDER BY SubCategories.Sub_Cat_ID ", False)
                 End If
 
 
@@ -136,7 +136,7 @@ Partial Public Class frm_OrderSecreen6X
 
                     If ds2.Tables(0).Rows.Count > 0 Then
                         If ds2.Tables(0).Rows.Count - MaxViewRow - CType(TableLayoutPanel1.Controls(CurrentGbxName).Controls(CurrentDgvOrderNo), DataGridView).RowCount > 0 Then
-                            For i As Integer = 0 To ds2.Tables(0).Rows.Count - MaxViewRow - CType(TableLayoutPanel1.Controls(CurrentGbxName).Controls(CurrentDgvOrderNo), DataGridView).RowCount
+                            For i As Integer = 0 To ds2.Tables(0).Rows.Count - MaxViewRow - CType(TableLayoutPanel1.Controls(CurrentGbxName).Controls(CurrentDgvOrderNo), DataGridView).RowCount - 1
                                 ds2.Tables(0).Rows(i).Delete()
                             Next
                         End If
@@ -152,10 +152,10 @@ Partial Public Class frm_OrderSecreen6X
                     ExecuteSelectQuery("SELECT Top(1) * FROM ScreensTransactions WHERE ScreenNo = 6 ORDER BY TransactionDate DESC")
                     If ds3.Tables(0).Rows.Count > 0 Then
                         If Not CBool(ds3.Tables(0).Rows(0).Item("IsTable").ToString) Then
-                            ExecuteUpdateQuery("DELETE ScreensTransactions WHERE Invoice_No = " & ds3.Tables(0).Rows(0).Item("Invoice_No").ToString, False)
+                            ExecuteUpdateQuery("DELETE ScreensTransactions WHERE ScreenNo = 6 AND Invoice_No = " & ds3.Tables(0).Rows(0).Item("Invoice_No").ToString, False)
                             ExecuteUpdateQuery("UPDATE MasterInvoice SET ReturnToOrderScreen6 = 1 WHERE (Invoice_No = " & ds3.Tables(0).Rows(0).Item("Invoice_No").ToString & ")", False)
                         Else
-                            ExecuteUpdateQuery("DELETE ScreensTransactions WHERE TableNo = " & ds3.Tables(0).Rows(0).Item("TableNo").ToString, False)
+                            ExecuteUpdateQuery("DELETE ScreensTransactions WHERE ScreenNo = 6 AND IsTable = 1 AND Invoice_No = " & ds3.Tables(0).Rows(0).Item("Invoice_No").ToString & " AND TableNo = " & ds3.Tables(0).Rows(0).Item("TableNo").ToString, False)
                             ExecuteUpdateQuery("UPDATE TempSlaveTable SET ReturnToOrderScreen6 = 1 WHERE (order_no = " & ds3.Tables(0).Rows(0).Item("Invoice_No").ToString & " AND Table_No = " & ds3.Tables(0).Rows(0).Item("TableNo").ToString & ")", False)
                         End If
                     End If
@@ -168,10 +168,10 @@ Partial Public Class frm_OrderSecreen6X
                 ExecuteSelectQuery("SELECT Top(1) * FROM ScreensTransactions WHERE ScreenNo = 6 ORDER BY TransactionDate DESC")
                 If ds3.Tables(0).Rows.Count > 0 Then
                     If Not CBool(ds3.Tables(0).Rows(0).Item("IsTable").ToString) Then
-                        ExecuteUpdateQuery("DELETE ScreensTransactions WHERE Invoice_No = " & ds3.Tables(0).Rows(0).Item("Invoice_No").ToString, False)
+                        ExecuteUpdateQuery("DELETE ScreensTransactions WHERE ScreenNo = 6 AND Invoice_No = " & ds3.Tables(0).Rows(0).Item("Invoice_No").ToString, False)
                         ExecuteUpdateQuery("UPDATE MasterInvoice SET ReturnToOrderScreen6 = 1 WHERE (Invoice_No = " & ds3.Tables(0).Rows(0).Item("Invoice_No").ToString & ")", False)
                     Else
-                        ExecuteUpdateQuery("DELETE ScreensTransactions WHERE TableNo = " & ds3.Tables(0).Rows(0).Item("TableNo").ToString, False)
+                        ExecuteUpdateQuery("DELETE ScreensTransactions WHERE ScreenNo = 6 AND IsTable = 1 AND Invoice_No = " & ds3.Tables(0).Rows(0).Item("Invoice_No").ToString & " AND TableNo = " & ds3.Tables(0).Rows(0).Item("TableNo").ToString, False)
                         ExecuteUpdateQuery("UPDATE TempSlaveTable SET ReturnToOrderScreen6 = 1 WHERE (order_no = " & ds3.Tables(0).Rows(0).Item("Invoice_No").ToString & " AND Table_No = " & ds3.Tables(0).Rows(0).Item("TableNo").ToString & ")", False)
                     End If
                     btnExecute_Click()
@@ -180,10 +180,10 @@ Partial Public Class frm_OrderSecreen6X
                     ExecuteSelectQuery("SELECT Top(1) * FROM ScreensTransactions WHERE ScreenNo = 6 ORDER BY TransactionDate DESC")
                     If ds3.Tables(0).Rows.Count > 0 Then
                         If Not CBool(ds3.Tables(0).Rows(0).Item("IsTable").ToString) Then
-                            ExecuteUpdateQuery("DELETE ScreensTransactions WHERE Invoice_No = " & ds3.Tables(0).Rows(0).Item("Invoice_No").ToString, False)
+                            ExecuteUpdateQuery("DELETE ScreensTransactions WHERE ScreenNo = 6 AND Invoice_No = " & ds3.Tables(0).Rows(0).Item("Invoice_No").ToString, False)
                             ExecuteUpdateQuery("UPDATE MasterInvoice SET ReturnToOrderScreen6 = 1 WHERE (Invoice_No = " & ds3.Tables(0).Rows(0).Item("Invoice_No").ToString & ")", False)
                         Else
-                            ExecuteUpdateQuery("DELETE ScreensTransactions WHERE TableNo = " & ds3.Tables(0).Rows(0).Item("TableNo").ToString, False)
+                            ExecuteUpdateQuery("DELETE ScreensTransactions WHERE ScreenNo = 6 AND IsTable = 1 AND Invoice_No = " & ds3.Tables(0).Rows(0).Item("Invoice_No").ToString & " AND TableNo = " & ds3.Tables(0).Rows(0).Item("TableNo").ToString, False)
                             ExecuteUpdateQuery("UPDATE TempSlaveTable SET ReturnToOrderScreen6 = 1 WHERE (order_no = " & ds3.Tables(0).Rows(0).Item("Invoice_No").ToString & " AND Table_No = " & ds3.Tables(0).Rows(0).Item("TableNo").ToString & ")", False)
                         End If
                     End If
