@@ -134,9 +134,10 @@ Partial Public Class frm_OrderSecreen6X
                 ExecuteSlaveQuery("SELECT Invoice_No FROM GetScreenOrder6WithOutTables (0,@FromDate ,@ToDate) WHERE ReturnToOrderScreen6 = 1 ORDER BY Sell_Time DESC", True)
             End If
         Catch ex As Exception
+            Return 0
         End Try
         iCount = 0
-        iCount = ds2.Tables(0).Rows.Count
+        If ds2.Tables.Count > 0 Then iCount = ds2.Tables(0).Rows.Count
 
         Return iCount
 
