@@ -72,7 +72,7 @@ Public Class frm_Payment
 			Dim msg As New frm_Msg(SharedFunction.ChangeMessages("FullNameCard"), False, 0)
 			msg.ShowDialog()
 			Me.Txt_FullName.SelectAll()
-			Me.Txt_Cvv2.Focus()
+			Me.Txt_FullName.Focus()
 			Return flag
 		End If
 		If Val(Me.txtMonth.Text) > 12 Then
@@ -107,7 +107,7 @@ Public Class frm_Payment
 
 	Private Sub SaveCardInfo()
 		If Me.chk_AutoFill.Checked Then
-			POSBuissnes.Customer.ModifyCashCardInfo(Me.Txt_CardNo.Text.Trim, Me.txtMonth.Text & Me.txtYear.Text.ToString.Substring(2, 2), Me.Txt_Cvv2.Text.Trim)
+			POSBuissnes.Customer.ModifyCashCardInfo(Me.Txt_CardNo.Text.Trim, Me.txtMonth.Text & Me.txtYear.Text.Trim, Me.Txt_Cvv2.Text.Trim)
 		End If
 	End Sub
 
