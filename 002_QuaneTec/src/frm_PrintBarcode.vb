@@ -27,8 +27,8 @@ Public Class frm_PrintBarcode
         ' from its designer default.
         fillPrintingSettings()
         Call Load_TreeProducts()
-        txtCompanyName.Text = POSBuissnes.Product.selectCompnayName
-        txtPhoneNo.Text = POSBuissnes.Product.selectCompnayPhoneNo
+        If CB_CompName.Checked Then txtCompanyName.Text = POSBuissnes.Product.selectCompnayName
+        If CB_PhoneNo.Checked Then txtPhoneNo.Text = POSBuissnes.Product.selectCompnayPhoneNo
 
 
         If bSysIsAutoRepair Then
