@@ -20,6 +20,7 @@ Partial Public Class frm_Products
         Else
             Dim frm As New frm_SubCategory
             frm.ShowDialog()
+            frm.Dispose()
             ' After the dialog closes, the combo and tree are reloaded so that added or changed
             ' sub-categories appear.
             FillSubCategoryCombo(cmbMainCatName.SelectedValue, cmbSubCatName, CompID, cmbBranches.SelectedValue, False)
@@ -52,10 +53,11 @@ Partial Public Class frm_Products
     End Sub
 
     Private Sub PrintPageHandler(ByVal sender As Object, ByVal args As PrintPageEventArgs)
-        Dim printFont As New Font("Arial", 16, FontStyle.Bold)
-        ' Draws a single page at 30,30. HasMorePages is never set, so text that overflows the page
-        ' is not printed.
-        args.Graphics.DrawString(TextToBePrinted, New Font(printFont, FontStyle.Bold), Brushes.Black, 30, 30)
+        Using printFont As New Font("Arial", 16, FontStyle.Bold)
+            ' Draws a single page at 30,30. HasMorePages is never set, so text that overflows the page
+            ' is not printed.
+            args.Graphics.DrawString(TextToBePrinted, printFont, Brushes.Black, 30, 30)
+        End Using
     End Sub
 
 #End Region
@@ -117,7 +119,7 @@ Partial Public Class frm_Products
                         tns.Nodes.Add(tnp)
                     Next
                     tnc.Nodes.Add(tns)
-                    tnc.ForeColor = Color.BlueViolet
+                    tns.ForeColor = Color.BlueViolet
                 Next
                 TreeProduct.Nodes.Add(tnc)
                 tnc.ForeColor = Color.Red
@@ -180,7 +182,7 @@ Partial Public Class frm_Products
                         tns.Nodes.Add(tnp)
                     Next
                     tnc.Nodes.Add(tns)
-                    tnc.ForeColor = Color.BlueViolet
+                    tns.ForeColor = Color.BlueViolet
                 Next
                 TreeProduct.Nodes.Add(tnc)
                 tnc.ForeColor = Color.Red
@@ -208,7 +210,7 @@ Partial Public Class frm_Products
         ' Recalculates only when the cell last entered is column 6 of a data row. The indices come
         ' from CellEnter, not from this event's arguments.
         If rowindex <> -1 And columnindex = 6 Then
-            If gvInventoryProduct.Rows(rowindex).Cells("Col_ActualQuantity").Value <> Nothing Then
+            If gvInventoryProduct.Rows(rowindex).Cells("Col_ActualQuantity").Value IsNot Nothing AndAlso gvInventoryProduct.Rows(rowindex).Cells("Col_ActualQuantity").Value.ToString() <> "" Then
 
                 ' EditedFormattedValue includes text that is still being typed and not yet
                 ' committed. Difference equals actual minus book quantity. Example: actual 8, book
@@ -342,10 +344,11 @@ Partial Public Class frm_Products
 
                 Else
                     Dim SubCatNumLength As Integer = ("99" & ScaleBarcode).Length
-                    ' Sub-categories of 10 and above have a two-digit prefix such as "9912", which
-                    ' no shorter prefix can match, so no length filter is applied. Example:
+                    ' Sub-categories of 10 and above have a prefix such as "9912". The length
+                    ' filter keeps longer codes that share the prefix, such as those of
+                    ' sub-categories 100 to 109 for "9910", out of the maximum. Example:
                     ' sub-category 12 with highest code 99120041 gives 99120042.
-                    Dim dtMaxLastItem As DataTable = Product.GetMaxBarcode("SELECT ISNULL(Max(Convert(Int,RIGHT(P_Barcode,4))),0) + 1 AS MaxBarcode FROM Products WHERE LEFT (P_Barcode," & SubCatNumLength & ") = @SubCatNo", "99" & ScaleBarcode, CompID, cmbBranches.SelectedValue)
+                    Dim dtMaxLastItem As DataTable = Product.GetMaxBarcode("SELECT ISNULL(Max(Convert(Int,RIGHT(P_Barcode,4))),0) + 1 AS MaxBarcode FROM Products WHERE LEFT (P_Barcode," & SubCatNumLength & ") = @SubCatNo AND LEN(P_Barcode) = " & (SubCatNumLength + 4), "99" & ScaleBarcode, CompID, cmbBranches.SelectedValue)
                     If dtMaxLastItem.Rows.Count > 0 Then
                         FirstItem = "000" & dtMaxLastItem.Rows(0).Item("MaxBarcode").ToString()
                         Dim strLast As String = FirstItem.Substring(FirstItem.Length - 4)
@@ -370,6 +373,7 @@ Partial Public Class frm_Products
                 ' Loads data for the generated code into the form.
                 GetProductInformations(Trim(txtP_Barcode.Text), 0, True)
             Catch ex As Exception
+                MessageBox.Show(ex.Message)
             End Try
         End If
 
@@ -526,6 +530,7 @@ Partial Public Class frm_Products
             ' The dialog's table is kept so pending alternatives survive reopening the dialog for
             ' the same barcode.
             dtAlterSave = frm.dtSave
+            frm.Dispose()
         End If
     End Sub
 
@@ -534,6 +539,7 @@ Partial Public Class frm_Products
             Dim frm As New frm_AdditionalBarcode(cmbBranches.SelectedValue)
             frm.MainBarcode = txtP_Barcode.Text
             frm.ShowDialog()
+            frm.Dispose()
         End If
     End Sub
 
@@ -555,6 +561,7 @@ Partial Public Class frm_Products
 
             frm.ShowDialog()
             dtAntiSave = frm.dtSave
+            frm.Dispose()
         End If
     End Sub
 
@@ -603,12 +610,14 @@ Partial Public Class frm_Products
         Try
             ds = Product.SelectProductBalance(txtBarcodeItemBalance.Text)
             If ds.Tables(0).Rows.Count > 0 Then
-                ' The grid is rebound only when rows come back, so an empty result leaves the
-                ' previous content shown.
+                ' The grid is rebound when rows come back, and an empty result clears it.
                 gv_ItemBalance.DataSource = ds.Tables(0)
+            Else
+                gv_ItemBalance.DataSource = Nothing
             End If
         Catch ex As Exception
-
+            gv_ItemBalance.DataSource = Nothing
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
