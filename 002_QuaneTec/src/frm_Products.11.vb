@@ -185,7 +185,7 @@ Partial Public Class frm_Products
                             defQty = (Val(dtInventoryProductEmpty.Rows(I).Item("ActualQuantity")) - Val(dtInventoryProductEmpty.Rows(I)("P_Current_Qnty")))
                             dtInventoryProductEmpty.Rows(I)("differenceQuantity") = defQty
                             defCost = defQty * dtInventoryProductEmpty.Rows(I)("P_Cost")
-                            dtInventoryProductEmpty.Rows(I)("DifferenceCost") = defCost + Val(dtInventoryProductEmpty.Rows(I)("DifferenceCost"))
+                            dtInventoryProductEmpty.Rows(I)("DifferenceCost") = defCost
                             gvInventoryProduct.DataSource = dtInventoryProductEmpty
                             txtCurrentQuantity.Clear()
                             txtSearchBarcod.Clear()
@@ -195,16 +195,17 @@ Partial Public Class frm_Products
                 End If
             End If
         Catch ex As Exception
-            ' Errors in this handler are written only to Debug output, and the user sees no
-            ' message.
+            ' Errors in this handler are written to Debug output and shown to the user.
             Debug.Print(ex.Message)
+            Dim frmMsgErr As New frm_Msg(ex.Message, False, 0)
+            frmMsgErr.ShowDialog()
         End Try
     End Sub
 
     Private Sub btn_RunRpt_Click(sender As Object, e As EventArgs) Handles btn_RunRpt.Click
         Dim ds As New DataSet
         Dim dsold As New DataSet
-        ' Any failure is swallowed. The grid keeps its previous contents and nothing is reported.
+        ' Any failure is reported to the user. The grid keeps its previous contents.
         Try
             txtBeginBalance.Text = "0"
             ds = POSBuissnes.Product.SelectProductTransaction(txtItemNo.Text, cmbStore.SelectedValue, dtpStartDate.Value.Date, dtpEndDate.Value.Date)
@@ -257,6 +258,8 @@ Partial Public Class frm_Products
             gvItemTransactions.DataSource = ds.Tables(1)
 
         Catch ex As Exception
+            Dim frmMsgErr As New frm_Msg(ex.Message, False, 0)
+            frmMsgErr.ShowDialog()
         End Try
     End Sub
 
@@ -298,6 +301,8 @@ Partial Public Class frm_Products
             End If
             gvSuppliersCompare.DataSource = ds.Tables(0)
         Catch ex As Exception
+            Dim frmMsgErr As New frm_Msg(ex.Message, False, 0)
+            frmMsgErr.ShowDialog()
         End Try
 
     End Sub
