@@ -222,7 +222,10 @@ Partial Public Class frm_Products
                 Dim dtprice As New DataTable
 
                 dtprice = Product.dtGetProductBarcodeByID(txtP_No1.Text, CompID, cmbBranches.SelectedValue)
-                ' Rows(0) needs at least one row back; an empty result throws here. Str puts a
+                If dtprice.Rows.Count = 0 Then
+                    Exit Sub
+                End If
+                ' Rows(0) needs at least one row back; an empty result prints nothing. Str puts a
                 ' leading space on positive numbers, and Val reads it back before the
                 ' three-decimal format, e.g. 2.5 prints as "2.500".
                 price = Str(dtprice.Rows(0).Item("TotalPrice"))
@@ -239,10 +242,10 @@ Partial Public Class frm_Products
 
             Else
                 Try
-                    ' Errors from this report are caught and nothing is shown.
+                    ' Errors from this report are caught and shown in a message.
                     PrintCrystalReport.PriceOfProduct(txtP_No1.Text, txtQtyPrint.Text, CompID, cmbBranches.SelectedValue)
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message)
                 End Try
 
             End If
@@ -596,7 +599,7 @@ Partial Public Class frm_Products
             obj.Dispose()
         Else
 
-            Dim msg As New frm_Msg("PleaseChoosemainCategory", False, 0)
+            Dim msg As New frm_Msg(SharedFunction.ChangeMessages("PleaseChoosemainCategory"), False, 0)
             msg.ShowDialog()
 
 
@@ -624,10 +627,10 @@ Partial Public Class frm_Products
             Dim frm As New frmCrystal_ReportsViewer
             frm.r = cryRpt
             ' The viewer is shown without waiting, and any error while building the report is
-            ' caught with no message.
+            ' caught and shown in a message.
             frm.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -677,7 +680,9 @@ Partial Public Class frm_Products
                     End If
                     ComCategories2.ValueMember = "Sub_Cat_ID"
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message)
+                    ComCategories2.Enabled = False
+                    Exit Sub
                 End Try
             End If
             ComCategories2.Enabled = True
