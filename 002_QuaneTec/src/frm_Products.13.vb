@@ -31,7 +31,9 @@ Partial Public Class frm_Products
                 ComCategories.ValueMember = "Sub_Cat_ID"
 
             Catch ex As Exception
-
+                System.Windows.Forms.MessageBox.Show(ex.Message)
+                CB_Categories.Checked = False
+                Return
             End Try
 
 
@@ -147,11 +149,13 @@ Partial Public Class frm_Products
                     ddl_SubCat.ValueMember = "Sub_Cat_ID"
                     ddl_SubCat.SelectedValue = 0
                 Catch ex As Exception
-
+                    System.Windows.Forms.MessageBox.Show(ex.Message)
+                    CB_SubCat.Checked = False
+                    Return
                 End Try
             End If
             ddl_SubCat.Enabled = True
-            ddl_MainCat.Enabled = True
+            ddl_MainCat.Enabled = CB_MainCat.Checked
             CB_SubCat.Enabled = True
         Else
             ' Only the subcategory combo is disabled; the main combo keeps its state.
