@@ -126,6 +126,11 @@ Partial Public Class frm_Products
                 Dim frmMsg As New frm_Msg(ChangeMessages("exportdone"), False, 0)
                 frmMsg.ShowDialog()
             Catch ex As Exception
+                Try
+                    xlWorkBook.DisplayAlerts = False
+                    xlWorkBook.Quit()
+                Catch
+                End Try
                 ' Any failure in the export, not only a missing Excel install, ends up at this
                 ' message.
                 Dim frmMsg As New frm_Msg(ChangeMessages("installMicrosoftOffice"), False, 0)
@@ -199,6 +204,11 @@ Partial Public Class frm_Products
 
 
             Catch ex As Exception
+                Try
+                    xlWorkBook.DisplayAlerts = False
+                    xlWorkBook.Quit()
+                Catch
+                End Try
                 Dim frmMsg As New frm_Msg(ChangeMessages("installMicrosoftOffice"), False, 0)
                 frmMsg.ShowDialog()
             End Try
@@ -304,7 +314,10 @@ Partial Public Class frm_Products
                         ' bound list shows and returns the right columns.
                         ddl_BarcodeSubCat.DataSource = dt
                     Catch ex As Exception
-
+                        Btn_PrintBarcodeQty.Enabled = False
+                        Btn_PrintBarcodeQtyGenerate.Enabled = False
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     End Try
 
 
@@ -514,6 +527,7 @@ Partial Public Class frm_Products
         ' The "All" row inserted in the sub-category list has value 0. Any other value reaches the
         ' query only through the shared Product.SubCatID, not as an argument.
         If ddl_BarcodeSubCat.SelectedValue = 0 Then
+            POSBuissnes.Product.SubCatID = 0
             dtAll = POSBuissnes.Product.GetAllProdectNotCreatedbyQty(CompID, cmbBranches.SelectedValue)
         Else
             POSBuissnes.Product.SubCatID = ddl_BarcodeSubCat.SelectedValue
@@ -591,13 +605,15 @@ Partial Public Class frm_Products
 
     End Sub
     Private Sub txtP_AName_TextChanged(sender As Object, e As EventArgs) Handles txtP_AName.TextChanged
-        ' Cheked is False on every call, so this branch always runs and txtP_EDesc is overwritten
-        ' with the Arabic name on each change.
-        Dim Cheked As Boolean = False
+        ' txtP_EDesc follows the Arabic name while it is empty or still holds the last copied
+        ' name. Once it is edited by hand it is left as is.
+        Static LastCopied As String = ""
+        Dim Cheked As Boolean = txtP_EDesc.Text <> LastCopied
 
         If txtP_EDesc.Text = "" Or Cheked = False Then
             Dim tx As String = txtP_AName.Text
             txtP_EDesc.Text = txtP_AName.Text
+            LastCopied = txtP_EDesc.Text
             If txtP_EDesc.Text = txtP_AName.Text Then
                 Cheked = True
             End If
