@@ -336,7 +336,7 @@ Partial Public Class frm_Products
 
     Private Sub txtQtyPrint_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtQtyPrint.KeyDown
         If e.KeyData = Keys.Enter Then
-            RB_A4.Focus()
+            FocusLabelTypeKeepChoice(RB_A4)
         End If
     End Sub
 
@@ -347,13 +347,23 @@ Partial Public Class frm_Products
     ''' </summary>
     Private Sub RB_A4_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles RB_A4.KeyDown
         If e.KeyData = Keys.Enter Then
-            RB_A10.Focus()
+            FocusLabelTypeKeepChoice(RB_A10)
         End If
     End Sub
     Private Sub RB_A10_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles RB_A10.KeyDown
         If e.KeyData = Keys.Enter Then
-            RB_ShilfTag.Focus()
+            FocusLabelTypeKeepChoice(RB_ShilfTag)
         End If
+    End Sub
+
+    Private Sub FocusLabelTypeKeepChoice(ByVal rb As RadioButton)
+        Dim a4 As Boolean = RB_A4.Checked
+        Dim a10 As Boolean = RB_A10.Checked
+        Dim shelf As Boolean = RB_ShilfTag.Checked
+        rb.Focus()
+        RB_A4.Checked = a4
+        RB_A10.Checked = a10
+        RB_ShilfTag.Checked = shelf
     End Sub
     Private Sub RB_ShilfTag_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles RB_ShilfTag.KeyDown
         If e.KeyData = Keys.Enter Then
