@@ -236,14 +236,16 @@ Partial Class frm_Products
                     If Trim(ProductInfoData.Tables(0).Rows(0).Item("P_ImagePath")) <> "" Then
                         Try
                             Dim PhotoPath As String = Path.Combine(mypath.FullName, "Images", "Products", "items", ProductInfoData.Tables(0).Rows(0).Item("P_ImagePath").ToString)
-                            ' If the file does not exist, imgItem keeps whatever image it already
-                            ' showed.
+                            ' If the file does not exist, imgItem shows no image.
                             If IO.File.Exists(PhotoPath) Then
                                 ' The stream is kept in a form field rather than closed here,
                                 ' because an image from Image.FromStream needs its stream open for
                                 ' as long as the image is used.
+                                If fsImgItem IsNot Nothing Then fsImgItem.Close()
                                 fsImgItem = New FileStream(PhotoPath, FileMode.Open, FileAccess.Read)
                                 imgItem.Image = Image.FromStream(fsImgItem)
+                            Else
+                                imgItem.Image = Nothing
                             End If
                         Catch ex As Exception
                             ' Any failure while opening or decoding the file shows no image.
@@ -261,11 +263,13 @@ Partial Class frm_Products
                     If Trim(ProductInfoData.Tables(0).Rows(0).Item("DisplayScreenImage")) <> "" Then
                         Try
                             ' Display-screen images are read from Images\Products\views under the
-                            ' application folder. If the file is missing, the current picture is
-                            ' left as it is.
+                            ' application folder. If the file is missing, no picture is shown.
                             If System.IO.File.Exists(mypath.FullName + "\Images\Products\views\" & ProductInfoData.Tables(0).Rows(0).Item("DisplayScreenImage")) Then
+                                If fsDisplay IsNot Nothing Then fsDisplay.Close()
                                 fsDisplay = New FileStream(mypath.FullName + "\Images\Products\views\" & ProductInfoData.Tables(0).Rows(0).Item("DisplayScreenImage"), FileMode.Open, FileAccess.Read)
                                 imgDisplayScreen.Image = Image.FromStream(fsDisplay)
+                            Else
+                                imgDisplayScreen.Image = Nothing
                             End If
                         Catch ex As Exception
                             imgDisplayScreen.Image = Nothing
@@ -282,13 +286,13 @@ Partial Class frm_Products
                 ' All flags are set inside one Try, in this order. If one assignment throws, the
                 ' flags after it keep their previous values.
                 Try
-                    CB_scale.Checked = IIf(IsDBNull(ProductInfoData.Tables(0).Rows(0).Item("IsScale")), "", ProductInfoData.Tables(0).Rows(0).Item("IsScale"))
-                    CB_IsActive.Checked = IIf(IsDBNull(ProductInfoData.Tables(0).Rows(0).Item("P_IsActive")), "", ProductInfoData.Tables(0).Rows(0).Item("P_IsActive"))
-                    CB_Isvisible.Checked = IIf(IsDBNull(ProductInfoData.Tables(0).Rows(0).Item("P_IsVisible")), "", ProductInfoData.Tables(0).Rows(0).Item("P_IsVisible"))
-                    CB_QtyLessThanZero.Checked = IIf(IsDBNull(ProductInfoData.Tables(0).Rows(0).Item("QtyLessThanZero")), "", ProductInfoData.Tables(0).Rows(0).Item("QtyLessThanZero"))
-                    CB_Expenses.Checked = IIf(IsDBNull(ProductInfoData.Tables(0).Rows(0).Item("Deducted_expense")), "", ProductInfoData.Tables(0).Rows(0).Item("Deducted_expense"))
-                    cb_EBT.Checked = IIf(IsDBNull(ProductInfoData.Tables(0).Rows(0).Item("EBT")), "", ProductInfoData.Tables(0).Rows(0).Item("EBT"))
-                    cb_RequestID.Checked = IIf(IsDBNull(ProductInfoData.Tables(0).Rows(0).Item("RequestID")), "", ProductInfoData.Tables(0).Rows(0).Item("RequestID"))
+                    CB_scale.Checked = IIf(IsDBNull(ProductInfoData.Tables(0).Rows(0).Item("IsScale")), False, ProductInfoData.Tables(0).Rows(0).Item("IsScale"))
+                    CB_IsActive.Checked = IIf(IsDBNull(ProductInfoData.Tables(0).Rows(0).Item("P_IsActive")), False, ProductInfoData.Tables(0).Rows(0).Item("P_IsActive"))
+                    CB_Isvisible.Checked = IIf(IsDBNull(ProductInfoData.Tables(0).Rows(0).Item("P_IsVisible")), False, ProductInfoData.Tables(0).Rows(0).Item("P_IsVisible"))
+                    CB_QtyLessThanZero.Checked = IIf(IsDBNull(ProductInfoData.Tables(0).Rows(0).Item("QtyLessThanZero")), False, ProductInfoData.Tables(0).Rows(0).Item("QtyLessThanZero"))
+                    CB_Expenses.Checked = IIf(IsDBNull(ProductInfoData.Tables(0).Rows(0).Item("Deducted_expense")), False, ProductInfoData.Tables(0).Rows(0).Item("Deducted_expense"))
+                    cb_EBT.Checked = IIf(IsDBNull(ProductInfoData.Tables(0).Rows(0).Item("EBT")), False, ProductInfoData.Tables(0).Rows(0).Item("EBT"))
+                    cb_RequestID.Checked = IIf(IsDBNull(ProductInfoData.Tables(0).Rows(0).Item("RequestID")), False, ProductInfoData.Tables(0).Rows(0).Item("RequestID"))
 
                 Catch ex As Exception
 
