@@ -113,19 +113,21 @@ Partial Public Class frm_Products
 		' txtService.
 		If IsAddNew Then
 			Dim ProductObj As New Product(txtP_Barcode.Text, txtP_Barcode.Text, Val(txtSrlNo.Text), txtP_AName.Text, cmbUnitName.SelectedValue, cmbMainCatName.SelectedValue, cmbSubCatName.SelectedValue, Purchase_StoreNo, cmbTax.SelectedValue, Val(PriceWithoutTaxes), Val(_SavePrice2), Val(_SavePrice3), Math.Round(Val(txtP_CurrentQty.Text), 3), Math.Round(Val(txtMinQty.Text)), Math.Round(Val(txtMaxQty.Text)), txtNotes.Text, Math.Round(Val(txtStartQty.Text)), Val(txtCost.Text), Math.Round(Val(txtpPoints.Text)), Val(txtService.Text), Val(txtDiscount.Text), Trim(txtP_EDesc.Text), CB_IsActive.Checked, CB_Isvisible.Checked, Trim(txtLogoPath.Text), Math.Round(Val(txtStartQty.Text)), CB_scale.Checked, Val(txtUpperDiscount.Text), Val(txtFirstCost.Text), Val(txtLastCost.Text), Val(txtLowestCost.Text), Val(txtHeightCost.Text), Me.txtDisplayScreenPathcc.Text, cmboMainSupplier.SelectedValue, Val(txtValidPeriod.Text), CB_QtyLessThanZero.Checked, CB_Expenses.Checked, dtp_DateDayCount.Text, cb_EBT.Checked, cb_RequestID.Checked, CompID, Me.cmbBranches.SelectedValue)
-			' Index 0 means every branch. One ProductObj is reused with only _BranchID changed, so
-			' _Result holds only the last branch's outcome. With no branch rows the loop is
-			' skipped and _Result stays 0.
+			' Index 0 means every branch. One ProductObj is reused with only _BranchID changed, and
+			' _Result keeps the first branch's result that is not 0. With no branch rows the loop is
+			' skipped and _Result stays 1.
 			If Cmb_Branches.SelectedIndex = 0 Then
 				Dim branchsTable As New DataTable
 				branchsTable = Branchs.GetAll_BranchsInformations(CompID)
 				Dim numBranchs As Integer = branchsTable.Rows.Count - 1
+				_Result = 1
 				For index As Integer = 0 To numBranchs
 
 
 					ProductObj._BranchID = branchsTable.Rows(index).Item("BranchNo")
 
-					_Result = ProductObj.SaveProduct
+					Dim branchResult As Integer = ProductObj.SaveProduct
+					If index = 0 OrElse _Result = 0 Then _Result = branchResult
 				Next
 			Else
 				_Result = ProductObj.SaveProduct
@@ -170,24 +172,26 @@ Partial Public Class frm_Products
 
 		End If
 
-		' This runs whatever _Result is, before the failure exits below. An existing row is
-		' updated even with 0. A new row is inserted only for a nonzero quantity. CInt rounds
-		' decimals and throws on non-numeric text.
+		' This runs only when the save returned 0. An existing row is updated even with 0. A new
+		' row is inserted only for a nonzero quantity. Text is read with Val, so non-numeric text
+		' counts as 0, and CInt rounds decimals.
+		If _Result = 0 Then
 		Dim getExistMultQty As New DataTable
 		getExistMultQty = Product.getMultQTy(txtP_Barcode.Text, CmbStoreQty.SelectedValue, CompID, cmbBranches.SelectedValue)
 
 		If getExistMultQty.Rows.Count > 0 Then
 
 			If txtQtyStore.Text <> "" AndAlso txtQtyStore.Text <> String.Empty Then
-				Product.UpdatetMultQTy(txtP_Barcode.Text, CInt(CmbStoreQty.SelectedValue), CInt(txtQtyStore.Text), CompID, cmbBranches.SelectedValue)
+				Product.UpdatetMultQTy(txtP_Barcode.Text, CInt(CmbStoreQty.SelectedValue), CInt(Val(txtQtyStore.Text)), CompID, cmbBranches.SelectedValue)
 			End If
 		Else
 
 			If txtQtyStore.Text <> "" AndAlso txtQtyStore.Text <> String.Empty Then
 				If CDbl(Val(txtQtyStore.Text)) <> 0 Then
-					Product.InsertMulteQty(txtP_Barcode.Text, CInt(CmbStoreQty.SelectedValue), CInt(txtQtyStore.Text), CDbl(txtCost.Text), CompID, cmbBranches.SelectedValue)
+					Product.InsertMulteQty(txtP_Barcode.Text, CInt(CmbStoreQty.SelectedValue), CInt(Val(txtQtyStore.Text)), CDbl(Val(txtCost.Text)), CompID, cmbBranches.SelectedValue)
 				End If
 			End If
+		End If
 		End If
 
 		BCheckInMulte = False
@@ -366,7 +370,7 @@ Partial Public Class frm_Products
 			txtp_Price2.Focus()
 			txtp_Price2.SelectAll()
 			Return True
-		ElseIf Not IsNumeric(Val(txtp_Price3.Text)) Then
+		ElseIf txtp_Price3.Text.Trim <> "" AndAlso Not IsNumeric(txtp_Price3.Text) Then
 			Dim fmsg As New frm_Msg(ChangeMessages("PleaseEnterNumbersOnly"), False, 0)
 			fmsg.ShowDialog()
 			txtp_Price3.Focus()
@@ -378,19 +382,19 @@ Partial Public Class frm_Products
 			txtP_CurrentQty.Focus()
 			txtP_CurrentQty.SelectAll()
 			Return True
-		ElseIf Not IsNumeric(Val(txtMaxQty.Text)) Then
+		ElseIf txtMaxQty.Text.Trim <> "" AndAlso Not IsNumeric(txtMaxQty.Text) Then
 			Dim fmsg As New frm_Msg(ChangeMessages("PleaseEnterNumbersOnly"), False, 0)
 			fmsg.ShowDialog()
 			txtMaxQty.Focus()
 			txtMaxQty.SelectAll()
 			Return True
-		ElseIf Not IsNumeric(Val(txtMinQty.Text)) Then
+		ElseIf txtMinQty.Text.Trim <> "" AndAlso Not IsNumeric(txtMinQty.Text) Then
 			Dim fmsg As New frm_Msg(ChangeMessages("PleaseEnterNumbersOnly"), False, 0)
 			fmsg.ShowDialog()
 			txtMinQty.Focus()
 			txtMinQty.SelectAll()
 			Return True
-		ElseIf Not IsNumeric(Val(txtSellLinmit.Text)) Then
+		ElseIf txtSellLinmit.Text.Trim <> "" AndAlso Not IsNumeric(txtSellLinmit.Text) Then
 			Dim fmsg As New frm_Msg(ChangeMessages("PleaseEnterNumbersOnly"), False, 0)
 			fmsg.ShowDialog()
 			txtSellLinmit.Focus()
