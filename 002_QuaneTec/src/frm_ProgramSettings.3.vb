@@ -310,18 +310,20 @@ Partial Public Class frm_ProgramSettings
             End If
         Next strPrinter
         '''''''''''''''''''''''''''''''''''''''''
-        cmdPrinterNameRP.SelectedIndex = 0
-        cmdPrinterNameIP.SelectedIndex = 0
-        cmdPrinterNameHP.SelectedIndex = 0
-        cmdPrinterNameKP.SelectedIndex = 0
-        cmdPrinterNameDP.SelectedIndex = 0
+        If cmdPrinterNameRP.Items.Count > 0 Then
+            cmdPrinterNameRP.SelectedIndex = 0
+            cmdPrinterNameIP.SelectedIndex = 0
+            cmdPrinterNameHP.SelectedIndex = 0
+            cmdPrinterNameKP.SelectedIndex = 0
+            cmdPrinterNameDP.SelectedIndex = 0
 
-        cmdPrinterName.SelectedIndex = 0
-        cmdTagPrinterName.SelectedIndex = 0
-        cmdCashPrinterName.SelectedIndex = 0
-        cmbA4PrinterName.SelectedIndex = 0
-        Cmb_MLabelPrinter.SelectedIndex = 0
-        Cmb_MCustPrinter.SelectedIndex = 0
+            cmdPrinterName.SelectedIndex = 0
+            cmdTagPrinterName.SelectedIndex = 0
+            cmdCashPrinterName.SelectedIndex = 0
+            cmbA4PrinterName.SelectedIndex = 0
+            Cmb_MLabelPrinter.SelectedIndex = 0
+            Cmb_MCustPrinter.SelectedIndex = 0
+        End If
 
         cb_Customized.Checked = False
         hideGroups()
@@ -409,6 +411,7 @@ Partial Public Class frm_ProgramSettings
         Get
             Dim ReadWater As New StreamReader(Directory.GetCurrentDirectory & "\water.txt")
             Dim strWater = ReadWater.ReadLine
+            ReadWater.Close()
             ' The file is read again on every access. Only "1" selects water2; anything else,
             ' including an empty file, selects water1.
             If strWater = "1" Then
