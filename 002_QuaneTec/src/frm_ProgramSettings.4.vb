@@ -96,9 +96,8 @@ Partial Public Class frm_ProgramSettings
                 CashCountScreen = False
             End If
 
-            ' SelectedItem is Nothing when no printer is chosen, and ToString then throws before
-            ' any setting has been written.
-            CashPrinterName = cmdCashPrinterName.SelectedItem.ToString
+            ' SelectedItem is Nothing when no printer is chosen, and an empty name is then stored.
+            CashPrinterName = Convert.ToString(cmdCashPrinterName.SelectedItem)
             ' DeleteHoldPassword is also the first argument to FillSettingsOfProgram below, so the
             ' reload receives the text just typed.
             DeleteHoldPassword = txtDeleteHoldProductPassword.Text
