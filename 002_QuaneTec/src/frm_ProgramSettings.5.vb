@@ -14,8 +14,8 @@ Partial Public Class frm_ProgramSettings
     ''' </summary>
     Private Sub fillDataSettings()
         ' Any exception ends loading at that step. Controls already set keep their new values, and
-        ' the rest keep whatever they showed before. The empty Catch means none of this is
-        ' reported.
+        ' the rest keep whatever they showed before. The Catch shows the error message so the
+        ' user knows loading did not finish.
         Try
             ' The highest position read below is 263. If the returned array is shorter, the first
             ' out-of-range read throws and loading stops there.
@@ -400,7 +400,7 @@ Partial Public Class frm_ProgramSettings
             If arrSetting(89) = 1 Then
                 cmbFRMPaymentSize.SelectedIndex = 1
             Else
-                cmbFRMPaymentSize.SelectedIndex = 1
+                cmbFRMPaymentSize.SelectedIndex = 0
             End If
 
             ' Val reads the leading number and yields 0 for empty or non-numeric text. For
@@ -725,7 +725,7 @@ Partial Public Class frm_ProgramSettings
             CB_AutoPointCust.Checked = arrSetting(261)
             btnTaxTransfer.IsToggled = arrSetting(245)
         Catch ex As Exception
-
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
 
     End Sub
