@@ -45,7 +45,7 @@ Partial Public Class frm_ProgramSettings
                         POSBuissnes.programsettings.SaveSetting(cmdPoints.SelectedValue.ToString, "-1", "245", "DelBlackAoutoTypeOldest", CompID, LocalBranchNo)
                     End If
                 Else
-                    DelKind = 1
+                    If CmbBlack.SelectedIndex <> 0 Then DelKind = 1
                     POSBuissnes.programsettings.SaveSetting(cmdPoints.SelectedValue.ToString, "-1", "245", "DelBlackAoutoTypeOldest", CompID, LocalBranchNo)
                 End If
                 ' Manual deletion stores -1 for both the automatic type (244) and the period
@@ -158,9 +158,10 @@ Partial Public Class frm_ProgramSettings
 
 
             If System.IO.File.Exists(System.IO.Directory.GetCurrentDirectory & "\Images\Approve.png") Then
-                Dim bmp As System.Drawing.Image = System.Drawing.Image.FromFile(System.IO.Directory.GetCurrentDirectory & "\Images\Approve.png")
-                Dim bmp1 As System.Drawing.Image = ResizeImage(bmp, ImgDim, ImgDim)
-                btnGroubButton.Image = bmp1
+                Using bmp As System.Drawing.Image = System.Drawing.Image.FromFile(System.IO.Directory.GetCurrentDirectory & "\Images\Approve.png")
+                    Dim bmp1 As System.Drawing.Image = ResizeImage(bmp, ImgDim, ImgDim)
+                    btnGroubButton.Image = bmp1
+                End Using
 
             Else
                 Dim frm_Msg As New frm_Msg("File not exists at current path ...\Images\Approve.png", False, 0)
@@ -270,9 +271,12 @@ Partial Public Class frm_ProgramSettings
         Return CType(destImage, System.Drawing.Image)
     End Function
     Private Sub SetButtonImageTopRight(ByVal btn As Button, imagePath As String, maxWidth As Integer, maxHeight As Integer)
-        Dim bmp As System.Drawing.Image = System.Drawing.Image.FromFile(imagePath)
-        Dim bmp1 As System.Drawing.Image = ResizeImage(bmp, maxWidth, maxHeight)
-        btn.Image = bmp1
+        Using bmp As System.Drawing.Image = System.Drawing.Image.FromFile(imagePath)
+            Dim bmp1 As System.Drawing.Image = ResizeImage(bmp, maxWidth, maxHeight)
+            Dim oldImage As System.Drawing.Image = btn.Image
+            btn.Image = bmp1
+            If oldImage IsNot Nothing Then oldImage.Dispose()
+        End Using
         btn.ImageAlign = System.Drawing.ContentAlignment.TopLeft
         btn.TextAlign = System.Drawing.ContentAlignment.BottomCenter
 
@@ -320,8 +324,8 @@ Partial Public Class frm_ProgramSettings
         ' before this runs.
         Dim files As String() = Directory.GetFiles(imgPath,
                                           "*.*",
-                                          SearchOption.TopDirectoryOnly).Where(Function(f) f.EndsWith(".jpg") _
-                                          OrElse f.EndsWith(".png") OrElse f.EndsWith(".bmp") OrElse f.EndsWith(".gif")).ToArray()
+                                          SearchOption.TopDirectoryOnly).Where(Function(f) f.EndsWith(".jpg", StringComparison.OrdinalIgnoreCase) _
+                                          OrElse f.EndsWith(".png", StringComparison.OrdinalIgnoreCase) OrElse f.EndsWith(".bmp", StringComparison.OrdinalIgnoreCase) OrElse f.EndsWith(".gif", StringComparison.OrdinalIgnoreCase)).ToArray()
 
         For Each file As String In files
 
