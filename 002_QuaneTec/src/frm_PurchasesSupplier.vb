@@ -153,13 +153,8 @@ Public Class frm_PurchasesSupplier
         ' value shows no message and falls through to the form reset at the end.
         i = SupplierObj.SaveSupplier
         If i = 0 Then
-            Dim Msg As New frm_Msg(SharedFunction.ChangeMessages("SavedSuccessfully"), False, 0)
-            Call Msg.ShowDialog()
-            Me.isDoneAndSave = True
-            Me.ReturnSupplierID = Val(txtSupNo.Text)
             ' The accounting copy is written only when the accounting database answers.
-            ' ReturnSupplierID and the success message are already set by then, even if the
-            ' transfer later fails.
+            ' ReturnSupplierID and the success message are set only after the transfer succeeds.
             If Account.TestConn Then
 
                 If TransToAccount() = False Then
@@ -173,6 +168,11 @@ Public Class frm_PurchasesSupplier
                 End If
 
             End If
+            Supplier.bInsertVistDaysOfSupplier(txtSupNo.Text, CB_Saturday.Checked, CB_Sunday.Checked, CB_Monday.Checked, CB_Thursday.Checked, CB_Tuesday.Checked, CB_Wednesday.Checked, CB_Friday.Checked, CB_AllDays.Checked)
+            Dim Msg As New frm_Msg(SharedFunction.ChangeMessages("SavedSuccessfully"), False, 0)
+            Call Msg.ShowDialog()
+            Me.isDoneAndSave = True
+            Me.ReturnSupplierID = Val(txtSupNo.Text)
         ElseIf i = -1 Then
             Dim Msg1 As New frm_Msg(SharedFunction.ChangeMessages("WorningThisNameAlreadyUsed"), False, 0)
             Call Msg1.ShowDialog()
@@ -204,7 +204,10 @@ Public Class frm_PurchasesSupplier
             Dim Msg As New frm_Msg(SharedFunction.ChangeMessages("UpdateSuccessfully"), False, 0)
             Call Msg.ShowDialog()
             If Account.TestConn Then 'Transfer  to account
-                UpdateTransToAccount()
+                If UpdateTransToAccount() = False Then
+                    Dim Msg5 As New frm_Msg(SharedFunction.ChangeMessages("TransSupplFail"), False, 0)
+                    Call Msg5.ShowDialog()
+                End If
 
             End If
 
@@ -253,9 +256,9 @@ Public Class frm_PurchasesSupplier
         txtContactMobile.Enabled = True
         txtContactEmail.Enabled = True
         tbDebtRoof.Enabled = True
-        ' The tax number stays disabled here. It opens only through cbUnderTax_CheckedChanged when
-        ' CB_UnderTax is checked.
-        tbTaxNumber.Enabled = False
+        ' The tax number opens here when CB_UnderTax is already checked, and otherwise through
+        ' cbUnderTax_CheckedChanged when CB_UnderTax is checked.
+        tbTaxNumber.Enabled = CB_UnderTax.Checked
         CB_UnderTax.Enabled = True
         CB_ُExternalSup.Enabled = False
         CB_Saturday.Enabled = True
@@ -267,7 +270,7 @@ Public Class frm_PurchasesSupplier
         CB_Friday.Enabled = True
         CB_AllDays.Enabled = True
         tbDebtRoof.Enabled = True
-        tbTaxNumber.Enabled = False
+        tbTaxNumber.Enabled = CB_UnderTax.Checked
         CB_UnderTax.Enabled = True
         CB_Saturday.Enabled = True
         CB_Sunday.Enabled = True
@@ -417,7 +420,7 @@ Public Class frm_PurchasesSupplier
         Return False
     End Function
     ''' <summary>
-    ''' This leaves txtSupNo, txt_DebtCount and CB_ُExternalSup untouched. Callers clear txtSupNo
+    ''' This leaves txtSupNo and CB_ُExternalSup untouched. Callers clear txtSupNo
     ''' themselves, and the external flag must keep its value because it filters the tree.
     ''' </summary>
     Private Sub ClearComponetns()
@@ -429,6 +432,7 @@ Public Class frm_PurchasesSupplier
         txtSupEMail.Clear()
         txtNotes.Clear()
         tbDebtRoof.Clear()
+        txt_DebtCount.Clear()
         tbTaxNumber.Clear()
         CB_UnderTax.Checked = False
 
