@@ -50,8 +50,9 @@ Public Class frm_ReadExcelPath
     End Sub
 
     Private Sub ShowMessage(MsgText As String)
-        Dim msg1 As New frm_Msg(SharedFunction.ChangeMessages(MsgText), 0, 0)
-        msg1.ShowDialog()
+        Using msg1 As New frm_Msg(SharedFunction.ChangeMessages(MsgText), 0, 0)
+            msg1.ShowDialog()
+        End Using
     End Sub
 
     Private Function CheckFileExists(PathFile As String) As Boolean
