@@ -78,6 +78,7 @@ Public Class frm_RelatedMaterialOfProduct2
     Public Sub btnNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_StripNew.Click
         EnableControls()
         ClearComponetns()
+        If cmbproduct.DataSource Is Nothing Then cmbproduct.DisplayMember = ""
         btn_StripSave.Enabled = True
         btn_StripUpdate.Enabled = False
         btn_StripDelete.Enabled = True
@@ -194,16 +195,23 @@ Public Class frm_RelatedMaterialOfProduct2
     End Sub
     Private Sub check()
         n = 0
-        ' An empty category or product combo falls back to its first entry and is not reported as
-        ' missing.
+        ' An empty category combo falls back to its first entry and is not reported as missing, as
+        ' does a product combo with no selection that has entries.
         If Val(Cmbmaingroup.SelectedValue) = 0 Then
             Cmbmaingroup.SelectedIndex = 0
         End If
         If Val(cmbsubGroup.SelectedValue) = 0 Then
             cmbsubGroup.SelectedIndex = 0
         End If
-        If Val(cmbproduct.SelectedValue) = 0 Then
+        If cmbproduct.SelectedIndex = -1 AndAlso cmbproduct.Items.Count > 0 Then
             cmbproduct.SelectedIndex = 0
+        End If
+        ' A product chosen in the tree leaves the combo unbound with its id in DisplayMember, as
+        ' Save reads it; an empty bound list gives no product.
+        If cmbproduct.SelectedValue Is Nothing AndAlso (cmbproduct.DataSource IsNot Nothing OrElse cmbproduct.DisplayMember = "") Then
+            sArabic = "الماده"
+            sEnglish = "Product"
+            n = n + 1
         End If
 
         ' Val gives 0 for empty or non-numeric text, so such input counts as missing. When several
@@ -229,6 +237,8 @@ Public Class frm_RelatedMaterialOfProduct2
         check()
         Dim test As Integer = 0
         If n = 0 Then
+            Dim idProduct As Object = cmbproduct.SelectedValue
+            If idProduct Is Nothing Then idProduct = cmbproduct.DisplayMember
             If GV_Details.Rows.Count > 0 Then
                 For q As Integer = 0 To GV_Details.Rows.Count - 1 Step 1
                     ' A sub-item whose value already matches a row's Barcod is skipped without a
@@ -238,10 +248,10 @@ Public Class frm_RelatedMaterialOfProduct2
                     End If
                 Next q
                 If test = 0 Then
-                    dtTableInformation.Rows.Add(cmbproduct.Text, cmbproduct.SelectedValue, cmbproduct2.Text, txtQtyOnHand.Text, txtbarcode.Text)
+                    dtTableInformation.Rows.Add(cmbproduct.Text, idProduct, cmbproduct2.Text, txtQtyOnHand.Text, txtbarcode.Text)
                 End If
             Else
-                dtTableInformation.Rows.Add(cmbproduct.Text, cmbproduct.SelectedValue, cmbproduct2.Text, txtQtyOnHand.Text, txtbarcode.Text)
+                dtTableInformation.Rows.Add(cmbproduct.Text, idProduct, cmbproduct2.Text, txtQtyOnHand.Text, txtbarcode.Text)
             End If
 
         ElseIf n = 1 Then
@@ -267,8 +277,8 @@ Public Class frm_RelatedMaterialOfProduct2
         cmbproduct.ValueMember = "P_Barcode"
         cmbproduct.DisplayMember = "P_ADesc"
         ' This selection fires SelectedIndexChanged, which loads the product's stored links into
-        ' the grid. An empty product list makes the assignment throw.
-        cmbproduct.SelectedIndex = 0
+        ' the grid. An empty product list is left without a selection.
+        If cmbproduct.Items.Count > 0 Then cmbproduct.SelectedIndex = 0
 
     End Sub
     Private Sub cmbproduct_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbproduct.SelectedIndexChanged
@@ -294,7 +304,7 @@ Public Class frm_RelatedMaterialOfProduct2
         Else
             ' Setting the barcode text fires TextChanged, which selects the matching item in
             ' cmbproduct2, so the two controls stay in step.
-            txtbarcode.Text = Val(cmbproduct2.SelectedValue)
+            txtbarcode.Text = CStr(cmbproduct2.SelectedValue)
         End If
 
     End Sub
@@ -330,6 +340,7 @@ Public Class frm_RelatedMaterialOfProduct2
             Cmbmaingroup.Text = "Sample Mall Branch"
             ' The root node is skipped because its Tag is 0 and it is not a product.
             If TreeFlavor.SelectedNode.Text <> RootNode.Text Then
+                cmbproduct.DataSource = Nothing
                 cmbproduct.Text = TreeFlavor.SelectedNode.Text
                 cmbproduct.DisplayMember = CStr(TreeFlavor.SelectedNode.Tag)
             End If
