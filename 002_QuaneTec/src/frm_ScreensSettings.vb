@@ -44,6 +44,7 @@ Public Class frm_ScreensSettings
             dt = ScreensSettings.GetScrrensSettings("SELECT * FROM Screens")
             Dt_Points = PointOfSales.GetAll_Points_InformationsInformations(companyInfo.compId, companyInfo.branchId)
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
             Exit Sub
         End Try
 
@@ -89,8 +90,8 @@ Public Class frm_ScreensSettings
 
 
             If s = MsgBoxResult.Yes Then
-                ' Rows are written one at a time. Checking stops at the first row with an empty
-                ' key cell, so rows before it have already been saved.
+                ' Every row is checked before any is written. Checking stops at the first row
+                ' with an empty key cell, so nothing is saved in that case.
                 For i As Integer = 0 To GV_ScreensSettings.RowCount - 1
                     If GV_ScreensSettings.Rows.Item(i).Cells("Col_Next").Value.ToString = "" Then
                         If InterfaceLanguage = InterfaceArabic Then
@@ -119,9 +120,10 @@ Public Class frm_ScreensSettings
                             frm.ShowDialog()
                         End If
                         Exit Sub
-                    Else
-                        ScreensSettings.UpdateScrrensSettings(GV_ScreensSettings.Rows.Item(i).Cells("Col_ScreenNo").Value.ToString, GV_ScreensSettings.Rows.Item(i).Cells("Col_ScreenDesc").Value.ToString, GV_ScreensSettings.Rows.Item(i).Cells("Col_ScreenPosX").Value.ToString, GV_ScreensSettings.Rows.Item(i).Cells("Col_ScreenPosY").Value.ToString, GV_ScreensSettings.Rows.Item(i).Cells("Col_Active").Value.ToString, GV_ScreensSettings.Rows.Item(i).Cells("Col_Next").Value.ToString, GV_ScreensSettings.Rows.Item(i).Cells("Col_Prev").Value.ToString, GV_ScreensSettings.Rows.Item(i).Cells("Col_Position").Value.ToString, CInt(GV_ScreensSettings.Rows.Item(i).Cells("Col_PointName").Value))
                     End If
+                Next
+                For i As Integer = 0 To GV_ScreensSettings.RowCount - 1
+                    ScreensSettings.UpdateScrrensSettings(GV_ScreensSettings.Rows.Item(i).Cells("Col_ScreenNo").Value.ToString, GV_ScreensSettings.Rows.Item(i).Cells("Col_ScreenDesc").Value.ToString, GV_ScreensSettings.Rows.Item(i).Cells("Col_ScreenPosX").Value.ToString, GV_ScreensSettings.Rows.Item(i).Cells("Col_ScreenPosY").Value.ToString, GV_ScreensSettings.Rows.Item(i).Cells("Col_Active").Value.ToString, GV_ScreensSettings.Rows.Item(i).Cells("Col_Next").Value.ToString, GV_ScreensSettings.Rows.Item(i).Cells("Col_Prev").Value.ToString, GV_ScreensSettings.Rows.Item(i).Cells("Col_Position").Value.ToString, CInt(GV_ScreensSettings.Rows.Item(i).Cells("Col_PointName").Value))
                 Next
                 ' Shown only after every row has passed the checks and been written.
                 If InterfaceLanguage = InterfaceArabic Then
