@@ -70,8 +70,9 @@ Public Class frm_SearchReservationByID
                 IsDoneAndSave = True
                 Me.Close()
             Else
-                Dim frmReturn As New frm_Msg(ChangeMessages("NumberOfTabelNotCorrect"), False, 0)
-                frmReturn.ShowDialog()
+                Using frmReturn As New frm_Msg(ChangeMessages("NumberOfTabelNotCorrect"), False, 0)
+                    frmReturn.ShowDialog()
+                End Using
             End If
         End If
     End Sub
