@@ -12,6 +12,7 @@ Public Class frm_SelectUser
         Dim dtUsersGroup As DataTable = POSBuissnes.User.dtGetUserGroup(CompID, LocalBranchNo)
         Dim drAllUserGroupRow As DataRow = dtUsersGroup.NewRow
         drAllUserGroupRow("UserGroup_EDesc") = "Select All"
+        drAllUserGroupRow("UserGroup_ADesc") = ChangeMessages("AllGroups")
         drAllUserGroupRow("UserGroup_ID") = "-1"
         ' The "Select All" row goes first so it is the default group.
         dtUsersGroup.Rows.InsertAt(drAllUserGroupRow, 0)
