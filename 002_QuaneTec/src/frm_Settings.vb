@@ -72,7 +72,7 @@ Public Class frm_Settings
         btn_Manufacturing.Enabled = Manufacturing
         btn_GiftVoucher1.Enabled = GiftVoucher
         btn_RetInv.Enabled = RetInv
-        btn_ChangeOrderDisplay.Enabled = True
+        btn_ChangeOrderDisplay.Enabled = ShowOrderSecreen
         sCustomerCarNumber = CarNumber
         nCustID = nCustomerID
     End Sub
@@ -141,8 +141,8 @@ Public Class frm_Settings
             Dim streamReaderObject As New StreamReader(Directory.GetCurrentDirectory + "\Count.txt")
             Dim StrLine As String = streamReaderObject.ReadLine
             streamReaderObject.Close()
-            Dim StreamWriterObject As New StreamWriter(Directory.GetCurrentDirectory + "\Count.txt")
             Dim In2 As Integer = CStr(StrLine)
+            Dim StreamWriterObject As New StreamWriter(Directory.GetCurrentDirectory + "\Count.txt")
             Dim Int3 = In2 + 1
             StreamWriterObject.WriteLine(CStr(Int3))
             StreamWriterObject.Close()
