@@ -83,11 +83,10 @@ Public Class frm_TypeBusns
 #End Region
     Private Sub btn_SetUp_Click(sender As Object, e As EventArgs) Handles btn_SetUp.Click
         Try
-            Dim objreader As New System.IO.StreamReader(System.IO.Directory.GetCurrentDirectory & "\CSS.txt")
             Dim CS As String
-
-            CS = Decrypt(objreader.ReadLine)
-            objreader.Close()
+            Using objreader As New System.IO.StreamReader(System.IO.Directory.GetCurrentDirectory & "\CSS.txt")
+                CS = Decrypt(objreader.ReadLine)
+            End Using
             ' Only a connection string that still names massdemo is rewritten; otherwise nothing
             ' is saved and the form stays open.
             If CS.Contains("massdemo") = True Then
@@ -126,6 +125,7 @@ Public Class frm_TypeBusns
             End If
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 #Region "Closing"
@@ -144,7 +144,7 @@ Public Class frm_TypeBusns
 #End Region
 
     Private Sub frm_TypeBusns_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        My.Computer.FileSystem.WriteAllText(System.IO.Directory.GetCurrentDirectory & "\Setup mass.txt", "0", True)
+        My.Computer.FileSystem.WriteAllText(System.IO.Directory.GetCurrentDirectory & "\Setup mass.txt", "0", False)
     End Sub
     Private keyDownStrting As String = ""
     ''' <summary>
