@@ -317,7 +317,7 @@ Partial Class frm_User
         '
         resources.ApplyResources(Me.txtHireDate, "txtHireDate")
         Me.txtHireDate.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
-        Me.txtHireDate.MaxDate = New Date(2012, 7, 16, 0, 0, 0, 0)
+        Me.txtHireDate.MaxDate = System.Windows.Forms.DateTimePicker.MaximumDateTime
         Me.txtHireDate.Name = "txtHireDate"
         Me.txtHireDate.Value = New Date(2012, 7, 16, 0, 0, 0, 0)
         '
