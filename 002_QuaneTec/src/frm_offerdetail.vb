@@ -229,9 +229,9 @@ Public Class frm_offerdetail
         End If
 
         ' Result and Result_intGiftQty start at 0. When neither gift box is checked,
-        ' Result_intGiftQty stays 0 and this first branch is taken. The -1 and 1 branches are
-        ' reached only when neither value is 0.
-        If Result = 0 Or Result_intGiftQty = 0 Then
+        ' Result_intGiftQty stays 0. The first branch is taken only when both values are 0;
+        ' otherwise the -1 and 1 branches report the failing insert.
+        If Result = 0 AndAlso Result_intGiftQty = 0 Then
             Dim Msg As New frm_Msg(CStr(SharedFunction.ChangeMessages("SavedSuccessfully")), False, 0)
             Msg.ShowDialog()
         ElseIf Result = -1 Or Result_intGiftQty = -1 Then
@@ -871,7 +871,7 @@ Public Class frm_offerdetail
     End Sub
     '*****************************************************
     Private Sub txtPerDiscount_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtPerDiscount.KeyPress
-        numeric_(txtbounsFixedPrice, e, ValidType.Dob)
+        numeric_(txtPerDiscount, e, ValidType.Dob)
     End Sub
 
     Private Sub cmbProductGift_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles cmbProductGift.SelectionChangeCommitted
@@ -914,10 +914,10 @@ Public Class frm_offerdetail
                 txtActiveG_AName.Text = dtTableCondition.Rows(Index)("Condition")
                 dtTableInformation.Rows.Clear()
                 For i As Integer = 0 To dtTable.Rows.Count - 1
-                    dtConditionItem = objCondition.selectProductByBarcod(dtTable.Rows(i)("Col_Barcode"), CompanyIncludeTax, SalePriceType)
+                    dtConditionItem = objCondition.selectProductByBarcod(dtTable.Rows(i)("P_Barcode"), CompanyIncludeTax, SalePriceType)
                     ' Each item's barcode must still be found as a product; an empty lookup makes
                     ' Rows(0) throw.
-                    dtTableInformation.Rows.Add(dtTable.Rows(i)("Col_Barcode"), dtConditionItem.Rows(0)("Col_Desc"), dtConditionItem.Rows(0)("Col_P"), dtTable.Rows(i)("Qty"), dtConditionItem.Rows(0)("P_Price2"), dtTable.Rows(i)("Price"), dtConditionItem.Rows(0)("Col_SubCatNo"))
+                    dtTableInformation.Rows.Add(dtTable.Rows(i)("P_Barcode"), dtConditionItem.Rows(0)("P_ADesc"), dtConditionItem.Rows(0)("P_Price1"), dtTable.Rows(i)("Qty"), dtConditionItem.Rows(0)("P_Price2"), dtTable.Rows(i)("Price"), dtConditionItem.Rows(0)("P_SubCat_No"))
 
                 Next
 
@@ -985,6 +985,7 @@ Public Class frm_offerdetail
             txtGiftQty.Visible = True
             lbl_ItemPriceOffer.Visible = True
             txtPriceGift.Visible = True
+            Btn_InsertProduct.Visible = True
             GV_ProductsGift.Visible = True
         End If
     End Sub
