@@ -35,6 +35,7 @@ Partial Public Class frm_salesreportmaker
         Dim ExcelApp As New Microsoft.Office.Interop.Excel.Application
         Dim WorkBk As Microsoft.Office.Interop.Excel.Workbook = ExcelApp.Workbooks.Add
         Dim WorkSht As Microsoft.Office.Interop.Excel.Worksheet = WorkBk.ActiveSheet
+        Try
 
 
         ' Relies on the new workbook having a sheet named "Sheet1".
@@ -86,6 +87,15 @@ Partial Public Class frm_salesreportmaker
         ' Keep this order: save, release the sheet, close and release the workbook, then quit and
         ' release Excel. GC.Collect then lets the Excel process exit.
         WorkBk.SaveAs(FILE_NAME)
+        Catch
+            ReleaseObject(WorkSht)
+            WorkBk.Close(False)
+            ReleaseObject(WorkBk)
+            ExcelApp.Quit()
+            ReleaseObject(ExcelApp)
+            GC.Collect()
+            Throw
+        End Try
         ReleaseObject(WorkSht)
         WorkBk.Close()
         ReleaseObject(WorkBk)
