@@ -54,11 +54,16 @@ Partial Public Class frm_salesreportmaker
 
     Private Sub ProcessingQRColumnWithNullValueInDataTable(ByRef dataTableInvoices As DataTable)
         Try
-            For Each Colm As DataColumn In dataTableInvoices.Columns
-                If Colm Is GetType(Byte()) Then
+            For Each Colm As DataColumn In dataTableInvoices.Columns.Cast(Of DataColumn)().ToList()
+                If Colm.DataType Is GetType(Byte()) Then
                     Dim ColumnName As String = Colm.ColumnName
                     Dim DataCol As New DataColumn(ColumnName & "_tmp", GetType(String))
-                    dataTableInvoices.Columns.Add(ColumnName)
+                    dataTableInvoices.Columns.Add(DataCol)
+                    ' The stored bytes are kept as Base64 text, so a row with a QR value is not
+                    ' shown as one without.
+                    For Each dRow As DataRow In dataTableInvoices.Rows
+                        If Not IsDBNull(dRow(Colm)) Then dRow(DataCol) = Convert.ToBase64String(CType(dRow(Colm), Byte()))
+                    Next
                     dataTableInvoices.Columns.Remove(Colm)
                     DataCol.ColumnName = ColumnName
                 End If
