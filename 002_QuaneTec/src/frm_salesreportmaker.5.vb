@@ -131,8 +131,8 @@ Partial Public Class frm_salesreportmaker
                 If SelectedRowIndexWS > -1 Then
                     If SelectedRowIndexWS < gvAllMasterInvoiceWS.Rows.Count Then
 
-                        Call Fill_GV_AllSlaveWastedAndSample(dtAllMasterInvoiceWS(gvAllMasterInvoiceWS.CurrentRow.Index).Item("Col_SellMasterNo"),
-                                                            dtAllMasterInvoiceWS(gvAllMasterInvoiceWS.CurrentRow.Index).Item("Col_SellMasterWSType"))
+                        Call Fill_GV_AllSlaveWastedAndSample(DirectCast(gvAllMasterInvoiceWS.CurrentRow.DataBoundItem, DataRowView).Row.Item("Master_No"),
+                                                            DirectCast(gvAllMasterInvoiceWS.CurrentRow.DataBoundItem, DataRowView).Row.Item("MasterWS_Type"))
 
                     End If
                 End If
@@ -143,8 +143,8 @@ Partial Public Class frm_salesreportmaker
     Private Sub gvAllMasterInvoiceWS_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles gvAllMasterInvoiceWS.CellClick
         ' RowIndex -1 is the header row, which has no invoice.
         If Not e.RowIndex = -1 Then
-            Call Fill_GV_AllSlaveWastedAndSample(dtAllMasterInvoiceWS.Rows(e.RowIndex)("Master_No"),
-                                                 dtAllMasterInvoiceWS(e.RowIndex).Item("MasterWS_Type"))
+            Call Fill_GV_AllSlaveWastedAndSample(DirectCast(gvAllMasterInvoiceWS.Rows(e.RowIndex).DataBoundItem, DataRowView).Row.Item("Master_No"),
+                                                 DirectCast(gvAllMasterInvoiceWS.Rows(e.RowIndex).DataBoundItem, DataRowView).Row.Item("MasterWS_Type"))
             ' Stored so key navigation continues from the clicked row.
             SelectedRowIndexWS = e.RowIndex
         End If
@@ -174,6 +174,8 @@ Partial Public Class frm_salesreportmaker
         lblReceipts.Text = FormatDecimals
         lblGiftTotalValue.Text = FormatDecimals
         lblPointValue.Text = FormatDecimals
+        lblBeginValue.Text = FormatDecimals
+        lblGiftCard.Text = FormatDecimals
         Dim DeliveryValue As Double = 0.0
         Dim DeliveryCost As Double = 0.0
         For I = 0 To dtstore1.Rows.Count - 1 'Branches
