@@ -149,7 +149,7 @@ Partial Public Class frm_salesreportmaker
                                                       Val(mtbStartDiscount.Text) / 100,
                                                 Val(mtbEndDiscount.Text) / 100,
                                                 cmdPoints.SelectedValue, cmdOrderType.SelectedValue, "", CompanyIncludeTax, SalePriceType)
-            If dt_PointValue.Rows.Count > 0 Then
+            If dtreturn1.Rows.Count > 0 Then
                 ' The returned points are formatted and converted back, so they are rounded to
                 ' display precision before being subtracted from the label's value, e.g. 120.00 −
                 ' 20.00 shows 100.
@@ -257,7 +257,7 @@ Partial Public Class frm_salesreportmaker
         Try
             ' RowIndex -1 is the header row, which has no master record.
             If e.RowIndex <> -1 Then
-                Me.FilldataSlaveStaffMeals(dtMasterStaff.Rows(gvMasterStaffMeals.CurrentRow.Index).Item("Master_No"), dtMasterStaff.Rows(gvMasterStaffMeals.CurrentRow.Index).Item("UserID"))
+                Me.FilldataSlaveStaffMeals(DirectCast(gvMasterStaffMeals.CurrentRow.DataBoundItem, DataRowView).Row.Item("Master_No"), DirectCast(gvMasterStaffMeals.CurrentRow.DataBoundItem, DataRowView).Row.Item("UserID"))
             End If
         Catch
         End Try
