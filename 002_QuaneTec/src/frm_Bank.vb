@@ -85,6 +85,7 @@ Public Class frm_Bank
     End Sub
 
     Private Sub btnNew_Click(sender As System.Object, e As System.EventArgs)
+        opr = 1
         EnableControls()
         btn_StripUpdate.Enabled = False
         btn_StripDelete.Enabled = False
@@ -166,6 +167,7 @@ Public Class frm_Bank
         txtBankNo.Clear()
         txtBankAName.Clear()
         txtBankEName.Clear()
+        btn_StripNew.Enabled = True
         btn_StripUpdate.Enabled = False
         btn_StripDelete.Enabled = False
 
@@ -214,9 +216,10 @@ Public Class frm_Bank
     End Sub
  
     Private Sub btn_StripDelete_Click(sender As Object, e As EventArgs) Handles btn_StripDelete.Click
-        ' Delete only arms opr; the record is removed later by Save, after the confirmation
-        ' prompt.
+        ' Delete arms opr and enables Save; the record is removed later by Save, after the
+        ' confirmation prompt.
         opr = 3
+        btn_StripSave.Enabled = True
     End Sub
 
     Private Sub btn_StripSave_Click(sender As Object, e As EventArgs) Handles btn_StripSave.Click
@@ -237,9 +240,9 @@ Public Class frm_Bank
                 frm.ShowDialog()
             End If
             DisableControls()
-            btnNew_Click(sender, e)
             ClearComponetns()
             Load_TreeBank()
+            btnNew_Click(sender, e)
         ElseIf opr = 3 Then
             If InterfaceLanguage = InterfaceArabic Then
                 Yes_No = MessageBox.Show("هل أنت متأكد من حذف السجل ؟", "حذف سجل", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
