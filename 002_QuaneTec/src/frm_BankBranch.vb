@@ -59,9 +59,10 @@ Public Class frm_BankBranch
         TreeArroot.ForeColor = Drawing.Color.Red
     End Sub
     Private Sub TreeBankBransh_AfterSelect(sender As Object, e As TreeViewEventArgs) Handles TreeBankBransh.AfterSelect
-        ' The root does not exit here. It continues to the branch lookup with its Tag of 0.
+        ' The root starts a new branch and exits here, without the branch lookup.
         If TreeBankBransh.SelectedNode.Level = 0 Then
             btn_StripNew_Click(sender, e)
+            Exit Sub
         End If
         If TreeBankBransh.SelectedNode.Level = 1 Then
             ClearComponetns()
