@@ -108,8 +108,6 @@ Public Class frm_CustomerGroup
             End If
 
             Call DeleteRecord()
-
-            txtCustGNo.Clear()
         End If
     End Sub
 
@@ -217,6 +215,8 @@ Public Class frm_CustomerGroup
                 Call ClearComponetns()
                 Call DisableControls()
                 Load_CustomerGroups()
+
+                txtCustGNo.Clear()
             End If
         End If
     End Sub
