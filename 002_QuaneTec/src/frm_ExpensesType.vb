@@ -92,7 +92,7 @@ Public Class frm_ExpensesType
             ' Columns 0, 1 and 2 are read as ID, Arabic name and English name.
             txtExpID.Text = dtGroup.Rows(0).Item(0).ToString
             txtExpTypeAName.Text = dtGroup.Rows(0).Item(1).ToString
-            ' Must stay after the Arabic name line, because setting the Arabic text copies it into
+            ' Must stay after the Arabic name line, because setting the Arabic text may copy it into
             ' the English box and this line then overwrites it with the stored English name.
             txtExpTypeEName.Text = dtGroup.Rows(0).Item(2).ToString
             ' An active flag of DBNull shows as unchecked.
@@ -275,8 +275,11 @@ Public Class frm_ExpensesType
 
 
     Private Sub txtExpTypeAName_TextChanged(sender As Object, e As EventArgs) Handles txtExpTypeAName.TextChanged
-        ' Every change to the Arabic name, typed or loaded, replaces the English name.
-        txtExpTypeEName.Text = txtExpTypeAName.Text
+        ' Outside update mode, every change to the Arabic name, typed or loaded, replaces the
+        ' English name.
+        If opr <> 2 Then
+            txtExpTypeEName.Text = txtExpTypeAName.Text
+        End If
     End Sub
 
 End Class
