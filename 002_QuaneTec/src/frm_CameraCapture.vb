@@ -35,11 +35,11 @@ Public Class frm_CameraCapture
             btn_back_Click(sender, e)
         ElseIf CaptureType = 3 Then
             Dim TimeArr() As String
-            ' The text must be "number:number". With no colon, TimeArr(1) throws, and non-numeric
-            ' parts throw in Convert.ToInt16.
+            ' The text must be "number:number"; otherwise recording does not start.
             TimeArr = txt_RecordTime.Text.Split(":")
-            Seconds = Convert.ToInt16(TimeArr(0))
-            MiliSec = Convert.ToInt16(TimeArr(1))
+            If TimeArr.Length < 2 OrElse Not Int16.TryParse(TimeArr(0), Seconds) OrElse Not Int16.TryParse(TimeArr(1), MiliSec) Then
+                Return
+            End If
 
             PictureBoxShowItem.Image = Nothing
             Timer1.Start()
@@ -51,7 +51,9 @@ Public Class frm_CameraCapture
         Try
             ' A failed save is skipped but imgCount still advances, so the numbered files can have
             ' gaps.
-            WebCameraControl1.GetCurrentImage.Save(Directory.GetCurrentDirectory + "/GifImgs/" + imgCount.ToString + ".bmp")
+            Using frame As Bitmap = WebCameraControl1.GetCurrentImage
+                frame.Save(Directory.GetCurrentDirectory + "/GifImgs/" + imgCount.ToString + ".bmp")
+            End Using
         Catch ex As Exception
         End Try
         imgCount = imgCount + 1
@@ -79,8 +81,8 @@ Public Class frm_CameraCapture
         End If
         lbl_RecordTime.Text = ScStr & ":" & McStr
         ' With "03:00" this stops when SecondsCount = 3 and MiliSecCount = 0, after 36 ticks.
-        ' MiliSec must be a multiple of 10 below 120, or the two counts never match.
-        If MiliSecCount = MiliSec And SecondsCount = Seconds Then
+        ' Any other MiliSec stops at the first tick that reaches or passes the entered time.
+        If SecondsCount * 120 + MiliSecCount >= Seconds * 120 + MiliSec Then
             lbl_RecordTime.Text = txt_RecordTime.Text
             Timer1.Stop()
             Dim ListOfImgs = New List(Of Bitmap)
@@ -94,12 +96,16 @@ Public Class frm_CameraCapture
             For Each img As IO.FileInfo In Images
                 ' Each frame goes into a 110x110 list for the small GIF and a 480x640 list for the
                 ' large one.
-                Dim imgtest As New Bitmap(110, 110)
-                imgtest = New Bitmap(Image.FromFile(Directory.GetCurrentDirectory + "/GifImgs/" + img.Name), 110, 110)
+                Dim imgtest As Bitmap
+                Using src As Image = Image.FromFile(Directory.GetCurrentDirectory + "/GifImgs/" + img.Name)
+                    imgtest = New Bitmap(src, 110, 110)
+                End Using
                 ListOfImgs.Add(imgtest)
 
-                Dim imgtest2 As New Bitmap(480, 640)
-                imgtest2 = New Bitmap(Image.FromFile(Directory.GetCurrentDirectory + "/GifImgs/" + img.Name), 480, 640)
+                Dim imgtest2 As Bitmap
+                Using src2 As Image = Image.FromFile(Directory.GetCurrentDirectory + "/GifImgs/" + img.Name)
+                    imgtest2 = New Bitmap(src2, 480, 640)
+                End Using
                 ListOfImgs2.Add(imgtest2)
 
 
@@ -130,6 +136,12 @@ Public Class frm_CameraCapture
             Catch ex As Exception
             End Try
             SaveAnimatedGif(ListOfImgs2, Directory.GetCurrentDirectory + "\GifImgs\ItemView.gif")
+            For Each bmp In ListOfImgs
+                bmp.Dispose()
+            Next
+            For Each bmp In ListOfImgs2
+                bmp.Dispose()
+            Next
             FinishCapture()
         End If
     End Sub
@@ -337,18 +349,20 @@ Public Class frm_CameraCapture
 
     Private Sub TakeAPicture()
         Try
-            WebCameraControl1.GetCurrentImage.Save(Directory.GetCurrentDirectory + "/GifImgs/TakeImage.bmp")
+            Using frame As Bitmap = WebCameraControl1.GetCurrentImage
+                frame.Save(Directory.GetCurrentDirectory + "/GifImgs/TakeImage.bmp")
+            End Using
         Catch ex As Exception
         End Try
         If CaptureType = 2 Then
-            Dim imgtest As New Bitmap(110, 110)
+            Dim imgtest As Bitmap
             Using img As Image = Image.FromFile(Directory.GetCurrentDirectory + "/GifImgs/TakeImage.bmp")
                 imgtest = New Bitmap(img, 110, 110)
             End Using
             PictureBoxShowItem.Image = imgtest
         ElseIf CaptureType = 4 Then
             ' Type 4 keeps a 581x451 copy; type 2 keeps a 110x110 copy.
-            Dim imgtest As New Bitmap(581, 451)
+            Dim imgtest As Bitmap
             Using img As Image = Image.FromFile(Directory.GetCurrentDirectory + "/GifImgs/TakeImage.bmp")
                 imgtest = New Bitmap(img, 581, 451)
             End Using
