@@ -95,6 +95,44 @@ Public Class QuaneTecNewDatabaseTests
         Assert.Equal("South bank", db.Scalar("SELECT Bank_EName FROM Banks WHERE Bank_ID = " & (last + 2)))
     End Sub
 
+    ' A second bank typed and saved straight after the first, without New, takes the next number.
+    <Fact>
+    Public Sub SecondBankSavedWithoutNewTakesTheNextNumber()
+        Dim last = CInt(db.Scalar("SELECT ISNULL(MAX(Bank_ID), 0) FROM Banks"))
+        OnSta(Sub()
+                  Using card As New frm_Bank
+                      card.Show()
+                      card.btn_StripNew.PerformClick()
+                      For Each name In {"East bank", "West bank"}
+                          card.txtBankAName.Text = name
+                          WhenOpen(Of frm_Msg)(Sub(m) m.Close())
+                          card.btn_StripSave.PerformClick()
+                      Next
+                  End Using
+              End Sub)
+        Assert.Equal("West bank", db.Scalar("SELECT Bank_AName FROM Banks WHERE Bank_ID = " & (last + 2)))
+    End Sub
+
+    ' A bank chosen on its card, deleted and saved with Yes, is removed.
+    <Fact>
+    Public Sub BankDeletedOnItsCardIsRemoved()
+        db.Scalar("INSERT INTO Banks (Bank_ID, Bank_AName, Bank_EName) VALUES (9501, N'Old bank', N'Old bank')")
+        OnSta(Sub()
+                  Dim yes As New Windows.Forms.Timer With {.Interval = 200, .Enabled = True}
+                  AddHandler yes.Tick, Sub() Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList().ForEach(Sub(f) f.DialogResult = DialogResult.Yes)
+                  Using card As New frm_Bank
+                      card.Show()
+                      card.TreeBank.SelectedNode = card.TreeBank.Nodes(0).Nodes.Cast(Of TreeNode)().First(Function(n) CInt(n.Tag) = 9501)
+                      card.btn_StripDelete.PerformClick()
+                      Assert.True(card.btn_StripSave.Enabled)
+                      WhenOpen(Of frm_Msg)(Sub(m) m.Close())
+                      card.btn_StripSave.PerformClick()
+                  End Using
+                  yes.Dispose()
+              End Sub)
+        Assert.Equal(0, CInt(db.Scalar("SELECT COUNT(*) FROM Banks WHERE Bank_ID = 9501")))
+    End Sub
+
     ' The company step takes the database's name from the branch note; a backup from the main menu
     ' writes it to the path just saved on the backup tab.
     <Fact>
