@@ -38,7 +38,9 @@ Partial Public Class frmFrontOffice
             End If
             ' Returns are offered only when both the first cashier row flag and the global
             ' AllowReturnProductOperation are true. dtCashier must hold at least one row.
-            Using frmSettings As frm_Settings = New frm_Settings(CBool(dtCashier.Rows(0).Item("AllowReturnProductOperation")) And AllowReturnProductOperation, dtCashier.Rows(0).Item("AllowManufacturingQty"), dtCashier.Rows(0).Item("PrintGiftVoucher"), ShowOrderSecreen, sCustomerCarNumber, cmdCustumerName.SelectedValue)
+            ' ShowOrderSecreen is 0 while the order screen is shown (Active, the first of its setting's
+            ' choices): only then is the order display offered.
+            Using frmSettings As frm_Settings = New frm_Settings(CBool(dtCashier.Rows(0).Item("AllowReturnProductOperation")) And AllowReturnProductOperation, dtCashier.Rows(0).Item("AllowManufacturingQty"), dtCashier.Rows(0).Item("PrintGiftVoucher"), ShowOrderSecreen = 0, sCustomerCarNumber, cmdCustumerName.SelectedValue)
             If frmSettings.ShowDialog = Windows.Forms.DialogResult.OK Then
                 ' RetVal picks the action. Values not listed here do nothing, and the handler goes
                 ' straight to refocusing the barcode box.
