@@ -377,18 +377,19 @@ Public Class frm_Company
 
         Dim _fileName As String
         With PFD_Logo
-            .Filter = "Image |*.bmp , *.jpg ,*.gif ,*.png ,*.tif | All Files | *.*"
-            .FilterIndex = 4
+            .Filter = "Image|*.bmp;*.jpg;*.gif;*.png;*.tif|All Files|*.*"
+            .FilterIndex = 1
             Dim ret As DialogResult
             ret = .ShowDialog
             If ret = Windows.Forms.DialogResult.OK Then
                 Try 'Try Statement for image format file 
                     ' If the file is not a readable image this throws before the path is set, so
                     ' the path box and picture stay unchanged.
-                    imgCompay.Image = Image.FromFile(.FileName)
+                    Using loaded As Image = Image.FromFile(.FileName)
+                        imgCompay.Image = New Bitmap(loaded)
+                    End Using
                     _fileName = PFD_Logo.FileName
                     txtLogoPath.Text = _fileName
-                    imgCompay.Image = System.Drawing.Image.FromFile(_fileName)
                 Catch ex As Exception
 
                     Dim frm As New frm_Msg(ChangeMessages("PleaseUsedJustFilesImage"), False, 0)
@@ -517,7 +518,9 @@ Public Class frm_Company
         If txtLogoPath.Text <> "" Then
             ' Any load failure is ignored, and the picture keeps its previous image.
             On Error Resume Next
-            imgCompay.Image = Image.FromFile(txtLogoPath.Text)
+            Dim loaded As Image = Image.FromFile(txtLogoPath.Text)
+            imgCompay.Image = New Bitmap(loaded)
+            loaded.Dispose()
         End If
     End Sub
 
