@@ -127,12 +127,14 @@ Public Class Frm_SuperMarketSettings
 
             End If
         Next
-        ' Selecting index 0 throws if no printers are installed, since the four lists stay empty.
+        ' With no printers installed the four lists stay empty and nothing is selected.
         ' A stored printer that is no longer installed leaves the first printer selected.
-        cmbA4PrinterName.SelectedIndex = Math.Max(0, cmbA4PrinterName.Items.IndexOf(arrSetting(127).ToString))
-        cmdPrinterNameKP.SelectedIndex = Math.Max(0, cmdPrinterNameKP.Items.IndexOf(arrSetting(13).ToString))
-        cmdPrinterName.SelectedIndex = Math.Max(0, cmdPrinterName.Items.IndexOf(arrSetting(52).ToString))
-        cmdTagPrinterName.SelectedIndex = 0
+        If cmdPrinterName.Items.Count > 0 Then
+            cmbA4PrinterName.SelectedIndex = Math.Max(0, cmbA4PrinterName.Items.IndexOf(arrSetting(127).ToString))
+            cmdPrinterNameKP.SelectedIndex = Math.Max(0, cmdPrinterNameKP.Items.IndexOf(arrSetting(13).ToString))
+            cmdPrinterName.SelectedIndex = Math.Max(0, cmdPrinterName.Items.IndexOf(arrSetting(52).ToString))
+            cmdTagPrinterName.SelectedIndex = 0
+        End If
 
         ' NumericUpDown throws when Value is outside Minimum..Maximum. That range is 1..365 here
         ' and for nudReturnPairod, and 0..365 for nudCountDaysPrint, so a stored value outside it
@@ -261,9 +263,8 @@ Public Class Frm_SuperMarketSettings
                 ElseIf cmdActivityKP.SelectedIndex = 0 Then
                     ActivityForKitchen = 1
                 End If
-                ' A null SelectedItem here throws, and the Catch below shows the message and
-                ' stops.
-                printerNameForKitchen = cmdPrinterNameKP.SelectedItem.ToString
+                ' With no printer chosen an empty name is saved.
+                printerNameForKitchen = Convert.ToString(cmdPrinterNameKP.SelectedItem)
 
 
                 ' The with-tax invoice uses ids 13–15 and the without-tax invoice uses ids 22–24.
@@ -284,7 +285,7 @@ Public Class Frm_SuperMarketSettings
                 ElseIf cmdActivityKP.SelectedIndex = 0 Then
                     ActivityForKitchen1 = 1
                 End If
-                printerNameForKitchen1 = cmdPrinterNameKP.SelectedItem.ToString
+                printerNameForKitchen1 = Convert.ToString(cmdPrinterNameKP.SelectedItem)
 
                 POSBuissnes.programsettings.SaveSetting(cmdPoints.SelectedValue.ToString, ActivityForKitchen1, "22", DBNull.Value, variables.CompID, variables.LocalBranchNo)
                 POSBuissnes.programsettings.SaveSetting(cmdPoints.SelectedValue.ToString, printerNameForKitchen1, "24", DBNull.Value, variables.CompID, variables.LocalBranchNo)
@@ -324,7 +325,7 @@ Public Class Frm_SuperMarketSettings
             POSBuissnes.programsettings.SaveSetting(cmdPoints.SelectedValue.ToString, cb_PrintReturn.Checked, "203", DBNull.Value, variables.CompID, variables.LocalBranchNo)
             POSBuissnes.programsettings.SaveSetting(cmdPoints.SelectedValue.ToString, CmbVideoInvoice.SelectedIndex, "235", DBNull.Value, variables.CompID, variables.LocalBranchNo)
             POSBuissnes.programsettings.SaveSetting(cmdPoints.SelectedValue.ToString, "T", "50", DBNull.Value, variables.CompID, variables.LocalBranchNo)
-            POSBuissnes.programsettings.SaveSetting(cmdPoints.SelectedValue.ToString, cmdPrinterName.SelectedItem.ToString, "53", DBNull.Value, variables.CompID, variables.LocalBranchNo)
+            POSBuissnes.programsettings.SaveSetting(cmdPoints.SelectedValue.ToString, Convert.ToString(cmdPrinterName.SelectedItem), "53", DBNull.Value, variables.CompID, variables.LocalBranchNo)
             POSBuissnes.programsettings.SaveSetting(cmdPoints.SelectedValue.ToString, "F", "51", DBNull.Value, variables.CompID, variables.LocalBranchNo)
             Debug.Print("In super Market " & My.Settings.dbName)
             ' The form is hidden rather than closed so that the next step, which receives Me, can
