@@ -59,6 +59,24 @@ Public Class QuaneTecNewDatabaseTests
         db.Scalar("UPDATE SettingsProgram SET Status = N'0' WHERE ID = 36")
     End Sub
 
+    ' With no cash printer chosen, as on a till without printers, the General tab still saves.
+    <Fact>
+    Public Sub GeneralTabSavesWithNoCashPrinterChosen()
+        OnSta(Sub()
+                  Using s As New frm_ProgramSettings
+                      s.Show()
+                      s.integrationTab.SelectedTab = s.TabP_GeneralSetting
+                      s.cmdCashPrinterName.SelectedIndex = -1
+                      s.txtDescountValue.Text = "4"
+                      WhenOpen(Of frm_Msg)(Sub(m) m.Close())
+                      s.btn_SaveGeneral.PerformClick()
+                  End Using
+              End Sub)
+        Assert.Equal("4", db.Scalar("SELECT Status FROM SettingsProgram WHERE PointNumber = 1 AND ID = 36"))
+        db.Scalar("UPDATE SettingsProgram SET Status = N'0' WHERE ID = 36")
+        db.Scalar("UPDATE SettingsProgram SET Status = N'POS' WHERE ID = 57")
+    End Sub
+
     ' 2.5 sold of an item with stock 20 leaves 17.5.
     <Fact>
     Public Sub SaleOfTwoAndAHalfLeavesSeventeenAndAHalf()
