@@ -576,7 +576,7 @@ Public Class frm_offerdetail
     End Sub
 
     Private Sub cmbNameProduct_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles cmbNameProduct.SelectionChangeCommitted
-        If cmbNameProduct.SelectedValue <> 0 Then
+        If cmbNameProduct.SelectedValue IsNot Nothing AndAlso cmbNameProduct.SelectedValue.ToString <> "0" Then
             txtBarcod.Text = cmbNameProduct.SelectedValue
         End If
     End Sub
@@ -875,7 +875,7 @@ Public Class frm_offerdetail
     End Sub
 
     Private Sub cmbProductGift_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles cmbProductGift.SelectionChangeCommitted
-        If cmbProductGift.SelectedValue <> 0 Then
+        If cmbProductGift.SelectedValue IsNot Nothing AndAlso cmbProductGift.SelectedValue.ToString <> "0" Then
             txtGiftProductBarcod.Text = cmbProductGift.SelectedValue
         End If
     End Sub
