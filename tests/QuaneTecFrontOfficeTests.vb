@@ -563,6 +563,28 @@ Public Class QuaneTecFrontOfficeTests
                       End Sub)
     End Sub
 
+    ' An open-price item (price 0) asks for its price: an amount typed with a thousands comma is
+    ' taken whole.
+    <Fact>
+    Public Sub OpenPriceTypedWithAThousandsCommaIsTakenWhole()
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_Tax, P_Price1, P_IsActive, CompID, BranchID) VALUES (N'9485', N'9485', N'Gift box', N'Gift box', 1, 0, 1, 1, 1)")
+        Dim entered As Double
+        Screens.OnSta(Sub()
+                          Using frm As New frmFrontOffice
+                              frm.dtCashier = UserData.SelectUserInformations_ByIDAndPassword(1, "1", 1, 1).Tables(0)
+                              frm.Show()
+                              frm.tbBarCode.Text = "9485"
+                              Screens.WhenOpen(Of frm_EnterPrice)(Sub(p)
+                                                                      Screens.Find(Of TextBox)(p, "ok").Text = "1,250"
+                                                                      Screens.Press(p, "done")
+                                                                      entered = p.returnVlue
+                                                                  End Sub)
+                              frm.AddProductToGVByBarcode(False)
+                          End Using
+                      End Sub)
+        Assert.Equal(1250.0, entered)
+    End Sub
+
     ' The close cash's drawer total, as the sales screen reads it before closing.
     Private Shared Function CashBox(ByVal frm As frmFrontOffice) As Double
         Return CDbl(GetType(frmFrontOffice).GetMethod("GetCashBox", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(frm, Nothing))
