@@ -90,6 +90,26 @@ Public Class QuaneTecProductsTests
               End Sub)
         Assert.Equal(6, CInt(db.Scalar("SELECT P_Current_Qnty FROM Products WHERE P_ID = '7040001'")))
     End Sub
+    ' A barcode counted twice in the stock count adds up its counts: 3 and 4 of 10 at cost 2 give a
+    ' difference of -3 that costs -6.
+    <Fact>
+    Public Sub BarcodeCountedTwiceCostsItsDifferenceOnce()
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_Tax, P_Cost, P_Current_Qnty, CompID, BranchID) VALUES ('7080001', '7080001', 'Sugar', 'Sugar', 1, 2, 10, 1, 1)")
+        Dim cost As Object = Nothing
+        OnSta(Sub()
+                  Using card As New frm_Products
+                      card.Show()
+                      card.cmbAllStores.SelectedValue = 1
+                      For Each counted In {"3", "4"}
+                          card.txtSearchBarcod.Text = "7080001"
+                          card.txtCurrentQuantity.Text = counted
+                          CallPrivate(card, "btn_Add_Click", card.btn_Add, EventArgs.Empty)
+                      Next
+                      cost = CType(card.gvInventoryProduct.DataSource, DataTable).Rows(0)("DifferenceCost")
+                  End Using
+              End Sub)
+        Assert.Equal(-6.0, CDbl(cost))
+    End Sub
     ' The card's tree lists each main group with its sub-groups and their items.
     <Fact>
     Public Sub TreeListsSubGroupsAndTheirItems()
