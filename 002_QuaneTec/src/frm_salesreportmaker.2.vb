@@ -38,6 +38,8 @@ Partial Public Class frm_salesreportmaker
         Dim SumDeliveryValue = 0R
         Dim SumDeliveryCost = 0R
         Dim ReturnsValueWithTax = 0R
+        Dim SumReturnsValue = 0R
+        Dim ExpensesTaken As Boolean = False
         dtMasterinvoiceBranches = New DataTable
         For i As Integer = 0 To dtstore1.Rows.Count - 1
             ' The branch fields are overwritten on every pass, before any data call of that pass.
@@ -101,23 +103,22 @@ Partial Public Class frm_salesreportmaker
                     ' 460.
                     lblTotalCostValue.Text = Val(lblTotalCostValue.Text) + Val(dtAllTotalCostAndPayments.Rows(0)("TotalCost") - TotalReturnCost).ToString("N2")
                     lblPaymentValue.Text = Val(lblPaymentValue.Text) + Val(dtAllTotalCostAndPayments.Rows(0)("TotalPrice")).ToString(FormatDecimals)
-                    ' Profit = price − cost − profit on returns − expenses, e.g. 1000 − 600 − 30 −
-                    ' 50 adds 320.
-                    lblTotalProfitValue.Text = Val(lblTotalProfitValue.Text) + Val(Val(dtAllTotalCostAndPayments.Rows(0)("TotalPrice")) - Val(dtAllTotalCostAndPayments.Rows(0)("TotalCost")) - TotalRetuensProfit - Val(lblExpenses.Text)).ToString("N2")
-                    lblTotalReturnValue.Text = Val(lblTotalReturnValue.Text) + TotalReturnsValue.ToString(FormatDecimals)
-                    lblTotalReturnValue.Text = Val(lblTotalReturnValue.Text) + lblTotalReturnValue.Text
+                    ' Profit = price − cost − profit on returns − expenses (the expenses of all
+                    ' branches, taken once), e.g. 1000 − 600 − 30 − 50 adds 320.
+                    lblTotalProfitValue.Text = Val(lblTotalProfitValue.Text) + Val(Val(dtAllTotalCostAndPayments.Rows(0)("TotalPrice")) - Val(dtAllTotalCostAndPayments.Rows(0)("TotalCost")) - TotalRetuensProfit - If(ExpensesTaken, 0R, Val(lblExpenses.Text))).ToString("N2")
+                    ExpensesTaken = True
                     ' dtreturn1 must hold at least one row here.
                     lblTotalReturnValue.Text = lblTotalReturnValue.Text - Val(dtreturn1.Rows(0)("ReturnPointValue").ToString).ToString(FormatDecimals)
                     GetAllVisitors = SalesReportUI.GetAllVisitors(dtpStartDate.Value.ToShortDateString, dtpEndDate.Value.ToShortDateString, TimeFrom, TimeTo, cmdCashier.SelectedValue, cmdCustomers.SelectedValue, cmdPaymentType.SelectedValue, cmdProduct.SelectedValue, cmbGroupItem.SelectedValue, cmdTax.SelectedValue,
                     Val(mtbStartDiscount.Text) / 100, Val(mtbEndDiscount.Text) / 100, cmdPoints.SelectedValue, cmdOrderType.SelectedValue, 0)
                     lblVisitorsNo.Text = Val(lblVisitorsNo.Text) + GetAllVisitors.Rows(0)("Vositors")
-                    TotalVisitors = Val(TotalVisitors) + Val(lblVisitorsNo.Text).ToString
+                    TotalVisitors = lblVisitorsNo.Text
 
                     ' Average spend per visitor, e.g. a price total of 1500 over 30 visitors gives
                     ' 50.
                     Dim AvgTotalPerson As Double = dtAllTotalCostAndPayments.Rows(0)("TotalPrice") / GetAllVisitors.Rows(0)("Vositors")
                     lblAvgConPerson.Text = Val(lblAvgConPerson.Text) + AvgTotalPerson.ToString(FormatDecimals)
-                    AvgConPerson = Val(AvgConPerson) + Val(lblAvgConPerson.Text).ToString
+                    AvgConPerson = lblAvgConPerson.Text
 
                 End If
             Else
@@ -132,7 +133,6 @@ Partial Public Class frm_salesreportmaker
             'حركة المبيعات TotalReturnsValue tbl master return
 
             lblTotalReturnValue.Text = Val(lblTotalReturnValue.Text) + TotalReturnsValue
-            lblTotalReturnValue.Text = Val(lblTotalReturnValue.Text) + lblTotalReturnValue.Text
             lblTotalReturnValue.Text = lblTotalReturnValue.Text - Val(dtreturn1.Rows(0)("ReturnPointValue").ToString).ToString(FormatDecimals)
 
             txtTotalCost.Text = Val(txtTotalCost.Text) + FormatDecimals
@@ -164,7 +164,7 @@ Partial Public Class frm_salesreportmaker
             Dim TotalPaymentValue As Double = 0
             Dim TotalProfitValue2 As Double = 0
             Dim Get_CashMulti As New DataTable
-            Get_CashMulti = POSBuissnes.SalesReportMaker.Get_CashMulti(dtpStartDate.Value.ToShortDateString, dtpEndDate.Value.ToShortDateString, cmdCashier.SelectedValue, cmdPoints.SelectedValue, mtbStartTime.Text.Trim, mtbEndTime.Text.Trim, -1, cmdCustomers.SelectedValue, cmdTax.SelectedValue, cmdPaymentType.SelectedValue, 0)
+            Get_CashMulti = POSBuissnes.SalesReportMaker.Get_CashMulti(dtpStartDate.Value.ToShortDateString, dtpEndDate.Value.ToShortDateString, cmdCashier.SelectedValue, cmdPoints.SelectedValue, TimeFrom, TimeTo, -1, cmdCustomers.SelectedValue, cmdTax.SelectedValue, cmdPaymentType.SelectedValue, 0)
 
             If Get_CashMulti.Rows.Count Then
                 If cmdPaymentType.SelectedValue = 1 Or cmdPaymentType.SelectedValue = 2 Then
@@ -216,9 +216,10 @@ Partial Public Class frm_salesreportmaker
 
 
             'Delivery Value of all sell invoices and Vistors -  Delivery value of Returns Invoices
-            ReturnsValueWithTax = TotalReturnsValueWithTax
+            ReturnsValueWithTax += TotalReturnsValueWithTax
+            SumReturnsValue += TotalReturnsValue
             Dim GetInvoicesHaveDelivary As New DataTable
-            GetInvoicesHaveDelivary = POSBuissnes.PrintCrystalReport.GetInvoicesHaveDelivary(dtpStartDate.Value.ToShortDateString, dtpEndDate.Value.ToShortDateString, cmdCashier.SelectedValue, cmdPoints.SelectedValue, mtbStartTime.Text.Trim, mtbEndTime.Text.Trim, TotalReturnsValue, DeliveryValue, lblExpenses.Text, CalDelValWithSalesReport, CalDelCostWithSalesReport, cmdCashier.Text, InvBatchNo)
+            GetInvoicesHaveDelivary = POSBuissnes.PrintCrystalReport.GetInvoicesHaveDelivary(dtpStartDate.Value.ToShortDateString, dtpEndDate.Value.ToShortDateString, cmdCashier.SelectedValue, cmdPoints.SelectedValue, TimeFrom, TimeTo, TotalReturnsValue, DeliveryValue, lblExpenses.Text, CalDelValWithSalesReport, CalDelCostWithSalesReport, cmdCashier.Text, InvBatchNo)
 
 
             For y As Integer = 0 To GetInvoicesHaveDelivary.Rows.Count - 1
@@ -262,9 +263,15 @@ Partial Public Class frm_salesreportmaker
         If dtMasterinvoiceBranches.Rows.Count > 0 Then
 
             ' The branch fields are switched to the branch of the first merged invoice before its
-            ' items are loaded; these values are stored encrypted in the invoice row.
+            ' items are loaded; the address and database name are stored encrypted in the invoice
+            ' row, and the password is taken from the matching branch row.
             BranchIPAddress = Decrypt(dtMasterinvoiceBranches.Rows(0)("IPAddress"))
             BranchDBName = Decrypt(dtMasterinvoiceBranches.Rows(0)("DBName"))
+            For Each drStore As DataRow In dtstore1.Rows
+                If Decrypt(drStore("IPAdress")) = BranchIPAddress And Decrypt(drStore("DBName")) = BranchDBName Then
+                    BranchPass = Decrypt(drStore("Pass"))
+                End If
+            Next
             dtSlaveInv = New DataTable
             dtSlaveInv = SalesReportUI.dtGetSlaveInvInformation(dtMasterinvoiceBranches.Rows(0)("Invoice_No"), cmdTax.SelectedValue, cmdProduct.SelectedValue, CB_AllInvoice.Checked, CompanyIncludeTax, SalePriceType,
                                                                        dtMasterinvoiceBranches.Rows(0)("point_No"), cmbGroupItem.SelectedValue)
@@ -289,9 +296,9 @@ Partial Public Class frm_salesreportmaker
             Next
 
 
-            ' The return label is reset here to TotalReturnsValue minus return points, replacing
-            ' what the branch loop accumulated.
-            lblTotalReturnValue.Text = TotalReturnsValue
+            ' The return label is reset here to the sum of every branch's TotalReturnsValue minus
+            ' return points, replacing what the branch loop accumulated.
+            lblTotalReturnValue.Text = SumReturnsValue
             lblTotalReturnValue.Text = lblTotalReturnValue.Text - Val(dtreturn1.Rows(0)("ReturnPointValue").ToString).ToString(FormatDecimals)
             lblTotalReturnValue.Text = Val(lblTotalReturnValue.Text).ToString(FormatDecimals)
 
@@ -377,6 +384,7 @@ Partial Public Class frm_salesreportmaker
             dtSlaveInv.Rows.Clear()
             gvSlaveInvoice.DataSource = dtSlaveInv
             LbNumOfAllItem.Text = 0
+            lblValueDiff.Text = CDbl(0).ToString(FormatDecimals)
 
         End If
 
