@@ -167,8 +167,8 @@ Partial Public Class frm_salesreportmaker
             '*********************CashMulti Total**********************************
 
             Dim dtCashMulti As New DataTable
-            ' Uses the raw masked time text, not the checked _TimeStart/_TimeEnd.
-            dtCashMulti = SalesReportMaker.Get_CashMulti(dtpStartDate.Value.ToShortDateString, dtpEndDate.Value.ToShortDateString, cmdCashier.SelectedValue, cmdPoints.SelectedValue, mtbStartTime.Text.Trim, mtbEndTime.Text.Trim, -1, cmdCustomers.SelectedValue, cmdTax.SelectedValue, cmdPaymentType.SelectedValue, InvBatchNo)
+            ' Uses the checked _TimeStart/_TimeEnd, like the main queries.
+            dtCashMulti = SalesReportMaker.Get_CashMulti(dtpStartDate.Value.ToShortDateString, dtpEndDate.Value.ToShortDateString, cmdCashier.SelectedValue, cmdPoints.SelectedValue, _TimeStart, _TimeEnd, -1, cmdCustomers.SelectedValue, cmdTax.SelectedValue, cmdPaymentType.SelectedValue, InvBatchNo)
             ' Any non-zero row count counts as True.
             If dtCashMulti.Rows.Count Then
                 ' Only the multi-payment part of the selected payment type is added to payment,
@@ -230,7 +230,7 @@ Partial Public Class frm_salesreportmaker
                     End If
                 Next
             End If
-            ' Runs only when invoices were found. Otherwise lblValueDiff keeps its previous value.
+            ' Runs only when invoices were found. Otherwise lblValueDiff is set to zero below.
             lblValueDiff.Text = SumTransferedCost.ToString(FormatDecimals)
 
             '1******************** End transfered cost
@@ -240,6 +240,7 @@ Partial Public Class frm_salesreportmaker
             dtSlaveInv.Rows.Clear()
             gvSlaveInvoice.DataSource = dtSlaveInv
             LbNumOfAllItem.Text = 0
+            lblValueDiff.Text = CDbl(0).ToString(FormatDecimals)
 
 
         End If
@@ -249,7 +250,7 @@ Partial Public Class frm_salesreportmaker
         Dim SumDailyBurned As Double = 0.0
         ' Returns with tax are subtracted from the drawer total below.
         SumDailyBurned = TotalReturnsValueWithTax
-        Dim dtInvoicesHaveDelivary As DataTable = POSBuissnes.PrintCrystalReport.GetInvoicesHaveDelivary(dtpStartDate.Value.ToShortDateString, dtpEndDate.Value.ToShortDateString, cmdCashier.SelectedValue, cmdPoints.SelectedValue, mtbStartTime.Text.Trim, mtbEndTime.Text.Trim, TotalReturnsValue, DeliveryValue, lblExpenses.Text, CalDelValWithSalesReport, CalDelCostWithSalesReport, cmdCashier.Text, InvBatchNo)
+        Dim dtInvoicesHaveDelivary As DataTable = POSBuissnes.PrintCrystalReport.GetInvoicesHaveDelivary(dtpStartDate.Value.ToShortDateString, dtpEndDate.Value.ToShortDateString, cmdCashier.SelectedValue, cmdPoints.SelectedValue, _TimeStart, _TimeEnd, TotalReturnsValue, DeliveryValue, lblExpenses.Text, CalDelValWithSalesReport, CalDelCostWithSalesReport, cmdCashier.Text, InvBatchNo)
         Dim SumValueDel As Double = 0
         Dim SumCostDel As Double = 0
         For i = 0 To dtInvoicesHaveDelivary.Rows.Count - 1
@@ -284,12 +285,12 @@ Partial Public Class frm_salesreportmaker
 
         ' The cash part of mixed payments is fetched only for all types (-1) or types 1, 2 and 8.
         If cmdPaymentType.SelectedValue = -1 Or cmdPaymentType.SelectedValue = 1 Or cmdPaymentType.SelectedValue = 2 Or cmdPaymentType.SelectedValue = 8 Then
-            SumCash = SalesReportMaker.Get_SumCashMixPayment(dtpStartDate.Value.ToShortDateString, dtpEndDate.Value.ToShortDateString, cmdCashier.SelectedValue, cmdPoints.SelectedValue, mtbStartTime.Text.Trim, mtbEndTime.Text.Trim, -1, cmdCustomers.SelectedValue, cmdTax.SelectedValue, cmdPaymentType.SelectedValue, InvBatchNo)
+            SumCash = SalesReportMaker.Get_SumCashMixPayment(dtpStartDate.Value.ToShortDateString, dtpEndDate.Value.ToShortDateString, cmdCashier.SelectedValue, cmdPoints.SelectedValue, _TimeStart, _TimeEnd, -1, cmdCustomers.SelectedValue, cmdTax.SelectedValue, cmdPaymentType.SelectedValue, InvBatchNo)
         End If
         ' The non-cash part is added to the payment label only when a single payment type is
         ' chosen.
         If cmdPaymentType.SelectedValue <> -1 Then
-            SumNonCash = SalesReportMaker.Get_MixPayment(dtpStartDate.Value.ToShortDateString, dtpEndDate.Value.ToShortDateString, cmdCashier.SelectedValue, cmdPoints.SelectedValue, mtbStartTime.Text.Trim, mtbEndTime.Text.Trim, -1, cmdCustomers.SelectedValue, cmdTax.SelectedValue, cmdPaymentType.SelectedValue, InvBatchNo)
+            SumNonCash = SalesReportMaker.Get_MixPayment(dtpStartDate.Value.ToShortDateString, dtpEndDate.Value.ToShortDateString, cmdCashier.SelectedValue, cmdPoints.SelectedValue, _TimeStart, _TimeEnd, -1, cmdCustomers.SelectedValue, cmdTax.SelectedValue, cmdPaymentType.SelectedValue, InvBatchNo)
         End If
 
         lblPaymentValue.Text = (dblPayment + SumNonCash).ToString(FormatDecimals)
