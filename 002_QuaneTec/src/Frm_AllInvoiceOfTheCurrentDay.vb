@@ -70,9 +70,9 @@ Public Class Frm_AllInvoiceOfTheCurrentDay
             DateTimePicker1.Value = Now.Date
 
             ' The times compare as zero-padded "HH:mm:ss" strings. With StartTime "04:00", a run
-            ' at 03:30:00 gives "03:30:00" <= "04:00:59", so the range starts yesterday and ends
+            ' at 03:30:00 gives "03:30:00" <= "04:00:00", so the range starts yesterday and ends
             ' today.
-            If (DateTime.Now.ToString("HH:mm:ss") >= "00:00:00" And DateTime.Now.ToString("HH:mm:ss") <= StartTime + ":59") Then
+            If (DateTime.Now.ToString("HH:mm:ss") >= "00:00:00" And DateTime.Now.ToString("HH:mm:ss") <= StartTime + ":00") Then
                 DateTimePicker1.Value = DateAdd(DateInterval.Day, -1, DateTimePicker1.Value)
                 DateTimePicker2.Value = DateTime.Now.ToString("yyyy/MM/dd")
             Else
