@@ -103,8 +103,8 @@ Public Class Frm_HoldSMS
 
             ' These are string comparisons, which order correctly only because "HH:mm:ss" is
             ' zero-padded and fixed width. For example, with StartTime "06:00" the limit is
-            ' "06:00:59", so at 03:15:00 the start date moves back a day.
-            If DateTime.Now.ToString("HH:mm:ss") >= "00:00:00" And DateTime.Now.ToString("HH:mm:ss") < modGame.StartTime + ":59" Then
+            ' "06:00:00", so at 03:15:00 the start date moves back a day.
+            If DateTime.Now.ToString("HH:mm:ss") >= "00:00:00" And DateTime.Now.ToString("HH:mm:ss") < modGame.StartTime + ":00" Then
                 dtpStartDate.Value = DateAdd(DateInterval.Day, -1, dtpStartDate.Value)
             Else
                 ' A business day that does not begin at midnight spans two calendar days, so the
