@@ -432,12 +432,12 @@ Partial Public Class frmFrontOffice
                                                     Dim endPeriodH As String = arrSetting(147)
                                                     Dim d1, d2 As Date
                                                     ' The zero-padded 24-hour strings compare correctly
-                                                    ' as text. Before startPeriodH:59 (for example
-                                                    ' "06:59") the report covers yesterday to today.
+                                                    ' as text. Before startPeriodH:00 (for example
+                                                    ' "06:00:00") the report covers yesterday to today.
                                                     ' Otherwise, when StartTime is not "00:00", it
                                                     ' covers today to tomorrow, and otherwise it covers
                                                     ' today only.
-                                                    If Date.Now.ToString("HH:mm:ss") >= "00:00:00" And Date.Now.ToString("HH:mm:ss") < startPeriodH & ":59" Then
+                                                    If Date.Now.ToString("HH:mm:ss") >= "00:00:00" And Date.Now.ToString("HH:mm:ss") < startPeriodH & ":00" Then
                                                         d1 = DateAdd(DateInterval.Day, -1, Date.Now)
                                                         d2 = Date.Now.ToString("yyyy/MM/dd")
                                                     ElseIf StartTime <> "00:00" Then
