@@ -270,11 +270,11 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
                 End If
             Else
                 ' "HH:mm:ss" is zero-padded and fixed-width, so comparing the strings orders them
-                ' as times. With StartTime "06:00", at 03:10:00 "03:10:00" < "06:00:59" holds, so
+                ' as times. With StartTime "06:00", at 03:10:00 "03:10:00" < "06:00:00" holds, so
                 ' the start date is set to the day before the end date; otherwise the end date is
                 ' set to the day after the start date. Another uncheck gives the same dates.
                 ' Exactly midnight fails the "> 00:00:00" test.
-                If DateTime.Now.ToString("HH:mm:ss") > "00:00:00" And DateTime.Now.ToString("HH:mm:ss") < StartTime & ":59" Then
+                If DateTime.Now.ToString("HH:mm:ss") > "00:00:00" And DateTime.Now.ToString("HH:mm:ss") < StartTime & ":00" Then
                     dtpStartDate.Value = DateAdd(DateInterval.Day, -1, dtpEndDate.Value)
                 ElseIf StartTime <> "00:00" Then
                     dtpEndDate.Value = DateAdd(DateInterval.Day, 1, dtpStartDate.Value)
