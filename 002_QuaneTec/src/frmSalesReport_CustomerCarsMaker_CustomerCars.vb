@@ -152,10 +152,10 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
             End Try
         Else
             ' The times are compared as zero-padded "HH:mm:ss" text, so string order matches clock
-            ' order. With StartTime "06:00" at 03:15, "03:15:00" is below "06:00:59", so the
+            ' order. With StartTime "06:00" at 03:15, "03:15:00" is below "06:00:00", so the
             ' business day began yesterday and the start date moves back one day. At 14:00 the end
             ' date moves forward one day instead. At exactly midnight the first test fails.
-            If Date.Now.ToString("HH:mm:ss") > "00:00:00" And Date.Now.ToString("HH:mm:ss") < StartTime & ":59" Then
+            If Date.Now.ToString("HH:mm:ss") > "00:00:00" And Date.Now.ToString("HH:mm:ss") < StartTime & ":00" Then
 
                 dtpStartDate.Value = DateAdd(DateInterval.Day, -1, dtpStartDate.Value)
             ElseIf StartTime <> "00:00" Then
