@@ -4,7 +4,7 @@ Partial Public Class frm_OrderSecreen1X
     ''' its Screens row (screen 1), table mode from setting 87, then the first page of orders.
     ''' </summary>
     Private Sub frmOrderSecreen_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        If DateTime.Now.ToString("HH:mm:ss") > "00:00:00" And DateTime.Now.ToString("HH:mm:ss") < StartTime + ":59" Then
+        If DateTime.Now.ToString("HH:mm:ss") > "00:00:00" And DateTime.Now.ToString("HH:mm:ss") < StartTime + ":00" Then
             FromDate = CDate(DateAdd(DateInterval.Day, -1, DateTime.Now).ToString("yyyy/MM/dd") + " " + StartTime)
             ToDate = CDate(DateTime.Now.ToString("yyyy/MM/dd") + " " + EndTime)
         ElseIf StartTime <> "00:00" Then
