@@ -11,11 +11,11 @@ Partial Public Class frm_OrderSecreen4X
 
     Private Sub frmOrderSecreen_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Zero-padded 24-hour "HH:mm:ss" strings sort the same as the times they show, so string
-        ' comparison works here. It is true from just after midnight to the end of StartTime's
+        ' comparison works here. It is true from just after midnight to the start of StartTime's
         ' minute, meaning the shift began yesterday. With StartTime "06:00" at 02:15, FromDate is
         ' yesterday 06:00 and ToDate is today's EndTime. Exactly 00:00:00 falls to the Else
         ' branch.
-        If DateTime.Now.ToString("HH:mm:ss") > "00:00:00" And DateTime.Now.ToString("HH:mm:ss") < StartTime + ":59" Then
+        If DateTime.Now.ToString("HH:mm:ss") > "00:00:00" And DateTime.Now.ToString("HH:mm:ss") < StartTime + ":00" Then
             FromDate = CDate(DateAdd(DateInterval.Day, -1, DateTime.Now).ToString("yyyy/MM/dd") + " " + StartTime)
             ToDate = CDate(DateTime.Now.ToString("yyyy/MM/dd") + " " + EndTime)
         Else
