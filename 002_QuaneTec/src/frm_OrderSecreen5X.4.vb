@@ -13,10 +13,10 @@ Partial Public Class frm_OrderSecreen5X
     ''' </summary>
     Private Sub frmOrderSecreen_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Plain string comparison works only because both sides are zero-padded HH:mm:ss, so
-        ' StartTime must be HH:mm. Before the start time (up to its 59th second), the business day
+        ' StartTime must be HH:mm. Before the start time, the business day
         ' began yesterday: with StartTime 06:00, a load at 02:15:00 gives yesterday 06:00 to
         ' today's EndTime. Exactly 00:00:00 fails the first test and falls to the Else.
-        If DateTime.Now.ToString("HH:mm:ss") > "00:00:00" And DateTime.Now.ToString("HH:mm:ss") < StartTime & ":59" Then
+        If DateTime.Now.ToString("HH:mm:ss") > "00:00:00" And DateTime.Now.ToString("HH:mm:ss") < StartTime & ":00" Then
             ' In these formats "/" is replaced by the current culture's date separator.
             FromDate = DateAdd(DateInterval.Day, -1, DateTime.Now).ToString("yyyy/MM/dd") & " " & StartTime
             ToDate = DateTime.Now.ToString("yyyy/MM/dd") & " " & EndTime
