@@ -14,10 +14,10 @@ Partial Public Class frm_OrderSecreen6X
     Private Sub frmOrderSecreen_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         ' Both sides are compared as text, which orders correctly only because both are
-        ' zero-padded 24-hour "HH:mm:ss". Before StartTime plus 59 seconds the business day began
+        ' zero-padded 24-hour "HH:mm:ss". Before StartTime the business day began
         ' yesterday. With StartTime "06:00", at 03:15:00 the window runs from yesterday 06:00 to
         ' today at EndTime.
-        If Now.ToString("HH:mm:ss") > "00:00:00" And Now.ToString("HH:mm:ss") < StartTime & ":59" Then
+        If Now.ToString("HH:mm:ss") > "00:00:00" And Now.ToString("HH:mm:ss") < StartTime & ":00" Then
             FromDate = DateAdd(DateInterval.Day, -1, Now).ToString("yyyy/MM/dd") & " " & StartTime
             ToDate = Now.ToString("yyyy/MM/dd") & " " & EndTime
         ElseIf StartTime <> "00:00" Then
