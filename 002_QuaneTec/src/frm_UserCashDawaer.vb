@@ -74,10 +74,10 @@ Public Class frm_UserCashDawaer
             End Try
         Else
             ' Both sides are fixed-width 24-hour strings, so comparing them as text orders them by
-            ' time of day. With StartTime "06:00", a time of 05:10:00 is below "06:00:59", so the
+            ' time of day. With StartTime "06:00", a time of 05:10:00 is below "06:00:00", so the
             ' start date moves back one day. The search then covers the business day that began
             ' yesterday.
-            If DateTime.Now.ToString("HH:mm:ss") > "00:00:00" And DateTime.Now.ToString("HH:mm:ss") < StartTime & ":59" Then
+            If DateTime.Now.ToString("HH:mm:ss") > "00:00:00" And DateTime.Now.ToString("HH:mm:ss") < StartTime & ":00" Then
                 Me.dtpStartDate.Value = DateAdd(DateInterval.Day, -1, Me.dtpStartDate.Value)
             Else
                 ' Any other time of day with a start later than midnight means the business day
@@ -452,9 +452,9 @@ Public Class frm_UserCashDawaer
                 End If
             End If
         Else
-            ' This is the same midnight rule as in Load: before the end of the StartTime minute,
+            ' This is the same midnight rule as in Load: before the start of the StartTime minute,
             ' the day belongs to yesterday's business day.
-            If DateTime.Now.ToString("HH:mm:ss") > "00:00:00" And DateTime.Now.ToString("HH:mm:ss") < StartTime & ":59" Then
+            If DateTime.Now.ToString("HH:mm:ss") > "00:00:00" And DateTime.Now.ToString("HH:mm:ss") < StartTime & ":00" Then
                 Me.dtpStartDate.Value = DateAdd(DateInterval.Day, -1, Me.dtpEndDate.Value)
             Else
                 If StartTime <> "00:00" Then
