@@ -103,11 +103,11 @@ Partial Public Class frm_salesreportmaker
                 End If
             Else
                 ' Compares "HH:mm:ss" strings, which order correctly because they are zero-padded
-                ' 24-hour times. With StartTime "06:00", a clock time up to 06:00:59 still belongs
+                ' 24-hour times. With StartTime "06:00", a clock time before 06:00:00 still belongs
                 ' to the previous business day, so each start date is set to the day before its end
                 ' date; otherwise each end date is set to the day after its start date. Another
                 ' uncheck gives the same dates.
-                If Date.Now.ToString("HH:mm:ss") > "00:00:00" And Date.Now.ToString("HH:mm:ss") < StartTime + ":59" Then
+                If Date.Now.ToString("HH:mm:ss") > "00:00:00" And Date.Now.ToString("HH:mm:ss") < StartTime + ":00" Then
                     dtpStartDate.Value = DateAdd(DateInterval.Day, -1, dtpEndDate.Value)
                     dtpStartDateWS.Value = DateAdd(DateInterval.Day, -1, dtpEndDateWS.Value)
                     dtpStartStaffMeals.Value = DateAdd(DateInterval.Day, -1, dtpEndStaffMeals.Value)
