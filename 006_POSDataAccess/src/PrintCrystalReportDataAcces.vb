@@ -17,10 +17,10 @@ and Company_No = @CompID and Branch_No = @BranchID "
         Dim dteStartTime As Date = Date.Now
 
         ' Both sides are zero-padded HH:mm:ss strings, so text order matches clock order. Until
-        ' the end of the StartTime minute the business day is still the previous one: with
-        ' StartTime "04:00" at 02:30, or even at 04:00:30, counting starts yesterday at 04:00. At
+        ' the StartTime minute the business day is still the previous one: with
+        ' StartTime "04:00" at 02:30, counting starts yesterday at 04:00; at 04:00:30 it starts today. At
         ' exactly 00:00:00 the first test fails and counting starts today.
-        If Date.Now.ToString("HH:mm:ss") > "00:00:00" And Date.Now.ToString("HH:mm:ss") < StartTime & ":59" Then
+        If Date.Now.ToString("HH:mm:ss") > "00:00:00" And Date.Now.ToString("HH:mm:ss") < StartTime & ":00" Then
             dteStartTime = DateAdd(DateInterval.Day, -1, Date.Now.Date)
         Else
             ' With StartTime "00:00" dteStartTime keeps the current time, but only its date part
