@@ -299,7 +299,7 @@ Partial Public Class frm_salesreportmaker
     Private Sub gvMasterStaffMeals_KeyUp(sender As Object, e As KeyEventArgs) Handles gvMasterStaffMeals.KeyUp
         If gvMasterStaffMeals.Rows.Count > 0 Then
 
-            dtSlaveInv = SalesReportMaker.dtAllSlaveStaffMeals2(dtMasterStaff.Rows(gvMasterStaffMeals.CurrentRow.Index)("Master_No"), dtMasterStaff.Rows(gvMasterStaffMeals.CurrentRow.Index)("UserID"))
+            dtSlaveInv = SalesReportMaker.dtAllSlaveStaffMeals2(DirectCast(gvMasterStaffMeals.CurrentRow.DataBoundItem, DataRowView).Row("Master_No"), DirectCast(gvMasterStaffMeals.CurrentRow.DataBoundItem, DataRowView).Row("UserID"))
             gvSlaveStaffMeals.DataSource = dtSlaveInv
             Dim Count As Double
             If dtSlaveInv.Rows.Count > 0 Then
