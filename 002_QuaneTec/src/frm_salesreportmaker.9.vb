@@ -257,10 +257,16 @@ Partial Public Class frm_salesreportmaker
         ' If the dialog is cancelled, filename stays Nothing. VB treats Nothing as equal to "", so
         ' nothing is saved.
         If filename <> "" Then
-            ' Deletes any existing file first so that SaveAs does not stop on Excel's replace-file
-            ' question.
-            If File.Exists(filename) Then File.Delete(filename)
-            xlWorkBook.SaveAs(filename)
+            Try
+                ' Deletes any existing file first so that SaveAs does not stop on Excel's
+                ' replace-file question.
+                If File.Exists(filename) Then File.Delete(filename)
+                xlWorkBook.SaveAs(filename)
+            Catch
+                xlWorkBook.Close(False)
+                xlApp.Quit()
+                Throw
+            End Try
             xlWorkBook.Close()
         End If
         xlApp.Quit()
