@@ -352,7 +352,8 @@ Public Class frm_GiftvoucherFromInvoice
     Private Sub txtCustomerNo_KeyUp(sender As Object, e As KeyEventArgs) Handles txtCustomerNo.KeyUp
         If e.KeyCode = Keys.Enter Then
             Try
-                cmbCustomerName.SelectedValue = txtCustomerNo.Text
+                cmbCustomerName.SelectedValue = CInt(txtCustomerNo.Text)
+                If cmbCustomerName.SelectedIndex = -1 Then Throw New ArgumentException("txtCustomerNo")
             Catch ex As Exception
                 Dim msg As New frm_Msg(SharedFunction.ChangeMessages("customernumberisinvalid"), False, 0)
                 msg.ShowDialog()
