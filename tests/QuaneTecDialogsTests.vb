@@ -125,6 +125,28 @@ Public Class QuaneTecDatabaseDialogsTests
         Assert.IsType(Of POSBuissnes.AgingCreditCustumer)(shown)
     End Sub
 
+    ' On the customers' credit screen, after the deposits' From date is picked, a cheque not yet
+    ' deposited is still left out of the customer's deposits: 50 in cash and a cheque of 30 give 50.
+    <Fact>
+    Public Sub UndepositedChequeStaysOutOfTheDepositsAfterTheFromDateIsPicked()
+        db.Scalar("INSERT INTO Customers (Cust_ID, Cust_Name, Register_Date, CompID, BranchID) VALUES (7802, N'Cheque customer', CAST(GETDATE() AS date), 1, 1)")
+        For Each v In {"7802, 1, 50", "7803, 5, 30"}
+            db.Scalar("INSERT INTO Receipt_Vouchers (Receipt_Voucher_ID, Receipt_Voucher_Type, Receipt_Voucher_Val, Receipt_From, Receipt_Voucher_Date, Deposite, Visibility, CompID, BranchID) VALUES (" & v & ", 7802, GETDATE(), 0, 1, 1, 1)")
+        Next
+        Dim deposits As String = Nothing
+        OnSta(Sub()
+                  Using credit As New frm_CreditCustomer
+                      credit.Show()
+                      credit.CB_ShowAllCustomers.Checked = True
+                      credit.CombCustomer.SelectedValue = 7802
+                      CallPrivate(credit, "CombCustomer_SelectionChangeCommitted", credit, EventArgs.Empty)
+                      CallPrivate(credit, "dtpDepositeFrom_CloseUp", credit, EventArgs.Empty)
+                      deposits = credit.lblTotalDeposite.Text
+                  End Using
+              End Sub)
+        Assert.Equal("50.000", deposits)
+    End Sub
+
     ' A receipt voucher opened from the customers' credit screen is saved for the chosen customer.
     <Fact>
     Public Sub ReceiptVoucherIsSavedForTheCustomer()
