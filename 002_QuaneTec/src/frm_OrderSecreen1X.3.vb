@@ -112,7 +112,7 @@ Partial Public Class frm_OrderSecreen1X
 
             If CType(TableLayoutPanel1.Controls.Item(gpName).Controls.Item(NameStr), DataGridView).DisplayedRowCount(False) < CType(TableLayoutPanel1.Controls.Item(gpName).Controls.Item(NameStr), DataGridView).RowCount AndAlso CType(TableLayoutPanel1.Controls.Item(gpName).Controls.Item(NameStr), DataGridView).Rows(CType(TableLayoutPanel1.Controls.Item(gpName).Controls.Item(NameStr), DataGridView).DisplayedRowCount(False)).Index <> CType(TableLayoutPanel1.Controls.Item(gpName).Controls.Item(NameStr), DataGridView).Rows(CType(TableLayoutPanel1.Controls.Item(gpName).Controls.Item(NameStr), DataGridView).RowCount - 1).Index Then
                 MaxViewRow = CType(TableLayoutPanel1.Controls.Item(gpName).Controls.Item(NameStr), DataGridView).DisplayedRowCount(False)
-                LastRowIndex2 = CType(CType(TableLayoutPanel1.Controls.Item(gpName).Controls.Item(NameStr), DataGridView).Rows(CType(TableLayoutPanel1.Controls.Item(gpName).Controls.Item(NameStr), DataGridView).DisplayedRowCount(False)).Cells("RowIndex").Value, Integer)
+                LastRowIndex2 = CType(CType(TableLayoutPanel1.Controls.Item(gpName).Controls.Item(NameStr), DataGridView).Rows(CType(TableLayoutPanel1.Controls.Item(gpName).Controls.Item(NameStr), DataGridView).DisplayedRowCount(False) - 1).Cells("RowIndex").Value, Integer)
                 If CType(TableLayoutPanel1.Controls.Item(gpName).Controls.Item(NameStr), DataGridView).Tag = 0 Then
                     ExecuteSlaveQuery("SELECT     dbo.Products.P_EDesc  +  case charindex('-',SlaveInv.Ptoducts_Desc,1) when  0 then ' ' else (right(SlaveInv.Ptoducts_Desc,  len(SlaveInv.Ptoducts_Desc)-charindex('-',SlaveInv.Ptoducts_Desc,1))) end as 'Ptoducts_Desc', " &
                                         "dbo.SlaveInv.Qty, dbo.SlaveInv.IndexRow " &
@@ -131,7 +131,7 @@ Partial Public Class frm_OrderSecreen1X
                             txt = txt.Substring(0, txt.Length - 5)
                         End If
                     End If
-                    ExecuteSlaveQuery(" SELECT   dbo.Products.P_EDesc  + case charindex('-',SlaveInv.Ptoducts_Desc,1) when  0 then ' ' else (right(SlaveInv.Ptoducts_Desc,  len(SlaveInv.Ptoducts_Desc)-charindex('-',SlaveInv.Ptoducts_Desc,1))) end as 'Ptoducts_Desc' , " &
+                    ExecuteSlaveQuery(" SELECT   dbo.Products.P_EDesc  + case charindex('-',TempSlaveTable.Ptoducts_Desc,1) when  0 then ' ' else (right(TempSlaveTable.Ptoducts_Desc,  len(TempSlaveTable.Ptoducts_Desc)-charindex('-',TempSlaveTable.Ptoducts_Desc,1))) end as 'Ptoducts_Desc' , " &
                                       "  dbo.TempSlaveTable.Qty, dbo.TempSlaveTable.IndexRow  " &
                                       "FROM         dbo.TempSlaveTable INNER JOIN " &
                                       "dbo.SubCategories ON dbo.TempSlaveTable.Sub_Cat_ID = dbo.SubCategories.Sub_Cat_ID INNER JOIN   " &
@@ -272,7 +272,7 @@ Partial Public Class frm_OrderSecreen1X
                             End If
                         End If
 
-                        ExecuteSlaveQuery("SELECT   dbo.Products.P_EDesc  + case charindex('-',SlaveInv.Ptoducts_Desc,1) when  0 then ' ' else (right(SlaveInv.Ptoducts_Desc,  len(SlaveInv.Ptoducts_Desc)-charindex('-',SlaveInv.Ptoducts_Desc,1))) end as 'Ptoducts_Desc' , " &
+                        ExecuteSlaveQuery("SELECT   dbo.Products.P_EDesc  + case charindex('-',TempSlaveTable.Ptoducts_Desc,1) when  0 then ' ' else (right(TempSlaveTable.Ptoducts_Desc,  len(TempSlaveTable.Ptoducts_Desc)-charindex('-',TempSlaveTable.Ptoducts_Desc,1))) end as 'Ptoducts_Desc' , " &
                                           "  dbo.TempSlaveTable.Qty, dbo.TempSlaveTable.IndexRow  " &
                                           "FROM         dbo.TempSlaveTable INNER JOIN " &
                                           "dbo.SubCategories ON dbo.TempSlaveTable.Sub_Cat_ID = dbo.SubCategories.Sub_Cat_ID INNER JOIN   " &
@@ -283,7 +283,7 @@ Partial Public Class frm_OrderSecreen1X
 
                     If ds2.Tables(0).Rows.Count > 0 Then
                         If (ds2.Tables(0).Rows.Count - MaxViewRow - CType(TableLayoutPanel1.Controls.Item(gpName).Controls.Item(NameStr), DataGridView).RowCount) > 0 Then
-                            For v As Integer = 0 To ds2.Tables(0).Rows.Count - MaxViewRow - CType(TableLayoutPanel1.Controls.Item(gpName).Controls.Item(NameStr), DataGridView).RowCount
+                            For v As Integer = 0 To ds2.Tables(0).Rows.Count - MaxViewRow - CType(TableLayoutPanel1.Controls.Item(gpName).Controls.Item(NameStr), DataGridView).RowCount - 1
                                 ds2.Tables(0).Rows(v).Delete()
                             Next v
                         End If
@@ -299,7 +299,7 @@ Partial Public Class frm_OrderSecreen1X
 
                     If ds3.Tables(0).Rows.Count > 0 Then
                         If CBool(ds3.Tables(0).Rows(0).Item("IsTable").ToString) = False Then
-                            ExecuteUpdateQuery("DELETE ScreensTransactions WHERE Invoice_No = " & ds3.Tables(0).Rows(0).Item("Invoice_No").ToString, False)
+                            ExecuteUpdateQuery("DELETE ScreensTransactions WHERE ScreenNo = 1 AND IsTable = 0 AND Invoice_No = " & ds3.Tables(0).Rows(0).Item("Invoice_No").ToString, False)
                             ExecuteUpdateQuery("UPDATE MasterInvoice SET ReturnToOrderScreen1 = 1 WHERE (Invoice_No = " & ds3.Tables(0).Rows(0).Item("Invoice_No").ToString() & ")", False)
                         Else
                             ExecuteUpdateQuery("DELETE ScreensTransactions WHERE ScreenNo = 1 AND TableNo = " & ds3.Tables(0).Rows(0).Item("TableNo").ToString & " AND Invoice_No = " & ds3.Tables(0).Rows(0).Item("Invoice_No").ToString, False)
@@ -316,7 +316,7 @@ Partial Public Class frm_OrderSecreen1X
 
                 If ds3.Tables(0).Rows.Count > 0 Then
                     If CBool(ds3.Tables(0).Rows(0).Item("IsTable").ToString) = False Then
-                        ExecuteUpdateQuery("DELETE ScreensTransactions WHERE Invoice_No = " & ds3.Tables(0).Rows(0).Item("Invoice_No").ToString, False)
+                        ExecuteUpdateQuery("DELETE ScreensTransactions WHERE ScreenNo = 1 AND IsTable = 0 AND Invoice_No = " & ds3.Tables(0).Rows(0).Item("Invoice_No").ToString, False)
                         ExecuteUpdateQuery("UPDATE MasterInvoice SET ReturnToOrderScreen1 = 1 WHERE (Invoice_No = " & ds3.Tables(0).Rows(0).Item("Invoice_No").ToString() & ")", False)
                     Else
                         ExecuteUpdateQuery("DELETE ScreensTransactions WHERE ScreenNo = 1 AND TableNo = " & ds3.Tables(0).Rows(0).Item("TableNo").ToString & " AND Invoice_No = " & ds3.Tables(0).Rows(0).Item("Invoice_No").ToString, False)
@@ -330,7 +330,7 @@ Partial Public Class frm_OrderSecreen1X
 
                     If ds3.Tables(0).Rows.Count > 0 Then
                         If CBool(ds3.Tables(0).Rows(0).Item("IsTable").ToString) = False Then
-                            ExecuteUpdateQuery("DELETE ScreensTransactions WHERE Invoice_No = " & ds3.Tables(0).Rows(0).Item("Invoice_No").ToString, False)
+                            ExecuteUpdateQuery("DELETE ScreensTransactions WHERE ScreenNo = 1 AND IsTable = 0 AND Invoice_No = " & ds3.Tables(0).Rows(0).Item("Invoice_No").ToString, False)
                             ExecuteUpdateQuery("UPDATE MasterInvoice SET ReturnToOrderScreen1 = 1 WHERE (Invoice_No = " & ds3.Tables(0).Rows(0).Item("Invoice_No").ToString() & ")", False)
                         Else
                             ExecuteUpdateQuery("DELETE ScreensTransactions WHERE ScreenNo = 1 AND TableNo = " & ds3.Tables(0).Rows(0).Item("TableNo").ToString & " AND Invoice_No = " & ds3.Tables(0).Rows(0).Item("Invoice_No").ToString, False)
