@@ -25,7 +25,7 @@ Partial Public Class frm_OrderSecreen1X
                 ' read.
                 Dim timeDiff = New TimeSpan(Now.Hour + 24 - CDate(Now.ToShortDateString & " " & lblTimer1.Text.Replace("-", "")).Hour, Now.Minute - CDate(Now.ToShortDateString & " " & lblTimer1.Text.Replace("-", "")).Minute, Now.Second - CDate(Now.ToShortDateString & " " & lblTimer1.Text.Replace("-", "")).Second)
                 ' A negative span prints with a leading "-". Removing it shows the magnitude, so
-                ' the text stays parseable as a time of day by the colour check below.
+                ' the text stays parseable as a span by the colour check below.
                 lblTimeEnd1.Text = timeDiff.ToString.Replace("-", "")
             Else
                 ' Same-day case. For example, now 14:05:10 and start 13:50:30 give 1 hour, -45
@@ -36,15 +36,13 @@ Partial Public Class frm_OrderSecreen1X
             ' The current colour picks which transition to test, so each tick checks only the
             ' change away from the colour already shown.
             If (lblTimeEnd1.ForeColor <> Color.Red) Then
-                ' The hour is checked as well because at one hour or more the minute field starts
-                ' again from 0. For example, 01:05:00 has minute 5 but must stay red.
-                If (CDate(lblTimeEnd1.Text.Replace("-", "")).Hour > 0 Or CDate(lblTimeEnd1.Text).Minute >= 20) Then
+                ' The whole span is counted, so 01:05:00 and 1.00:05:00 stay red.
+                If (TimeSpan.Parse(lblTimeEnd1.Text).TotalMinutes >= 20) Then
                     lblTimeEnd1.ForeColor = Color.Red
                 End If
             Else
-                ' Both parts are needed to return to black: under one hour and under 20 minutes.
                 ' This mirrors the red rule exactly, so 00:19:59 is black and 00:20:00 is red.
-                If (CDate(lblTimeEnd1.Text.Replace("-", "")).Hour = 0 And CDate(lblTimeEnd1.Text).Minute < 20) Then
+                If (TimeSpan.Parse(lblTimeEnd1.Text).TotalMinutes < 20) Then
                     lblTimeEnd1.ForeColor = Color.Black
                 End If
             End If
@@ -64,11 +62,11 @@ Partial Public Class frm_OrderSecreen1X
                 lblTimeEnd2.Text = timeDiff.ToString.Replace("-", "")
             End If
             If (lblTimeEnd2.ForeColor <> Color.Red) Then
-                If (CDate(lblTimeEnd2.Text.Replace("-", "")).Hour > 0 Or CDate(lblTimeEnd2.Text).Minute >= 20) Then
+                If (TimeSpan.Parse(lblTimeEnd2.Text).TotalMinutes >= 20) Then
                     lblTimeEnd2.ForeColor = Color.Red
                 End If
             Else
-                If (CDate(lblTimeEnd2.Text.Replace("-", "")).Hour = 0 And CDate(lblTimeEnd2.Text).Minute < 20) Then
+                If (TimeSpan.Parse(lblTimeEnd2.Text).TotalMinutes < 20) Then
                     lblTimeEnd2.ForeColor = Color.Black
                 End If
             End If
@@ -84,11 +82,11 @@ Partial Public Class frm_OrderSecreen1X
                 lblTimeEnd3.Text = timeDiff.ToString.Replace("-", "")
             End If
             If (lblTimeEnd3.ForeColor <> Color.Red) Then
-                If (CDate(lblTimeEnd3.Text.Replace("-", "")).Hour > 0 Or CDate(lblTimeEnd3.Text.Replace("-", "")).Minute >= 20) Then
+                If (TimeSpan.Parse(lblTimeEnd3.Text).TotalMinutes >= 20) Then
                     lblTimeEnd3.ForeColor = Color.Red
                 End If
             Else
-                If (CDate(lblTimeEnd3.Text.Replace("-", "")).Hour = 0 And CDate(lblTimeEnd3.Text.Replace("-", "")).Minute < 20) Then
+                If (TimeSpan.Parse(lblTimeEnd3.Text).TotalMinutes < 20) Then
                     lblTimeEnd3.ForeColor = Color.Black
                 End If
             End If
@@ -104,11 +102,11 @@ Partial Public Class frm_OrderSecreen1X
                 lblTimeEnd4.Text = timeDiff.ToString.Replace("-", "")
             End If
             If (lblTimeEnd4.ForeColor <> Color.Red) Then
-                If (CDate(lblTimeEnd4.Text.Replace("-", "")).Hour > 0 Or CDate(lblTimeEnd4.Text.Replace("-", "")).Minute >= 20) Then
+                If (TimeSpan.Parse(lblTimeEnd4.Text).TotalMinutes >= 20) Then
                     lblTimeEnd4.ForeColor = Color.Red
                 End If
             Else
-                If (CDate(lblTimeEnd4.Text.Replace("-", "")).Hour = 0 And CDate(lblTimeEnd4.Text.Replace("-", "")).Minute < 20) Then
+                If (TimeSpan.Parse(lblTimeEnd4.Text).TotalMinutes < 20) Then
                     lblTimeEnd4.ForeColor = Color.Black
                 End If
             End If
@@ -123,11 +121,11 @@ Partial Public Class frm_OrderSecreen1X
                 lblTimeEnd5.Text = timeDiff.ToString.Replace("-", "")
             End If
             If (lblTimeEnd5.ForeColor <> Color.Red) Then
-                If (CDate(lblTimeEnd5.Text.Replace("-", "")).Hour > 0 Or CDate(lblTimeEnd5.Text.Replace("-", "")).Minute >= 20) Then
+                If (TimeSpan.Parse(lblTimeEnd5.Text).TotalMinutes >= 20) Then
                     lblTimeEnd5.ForeColor = Color.Red
                 End If
             Else
-                If (CDate(lblTimeEnd5.Text.Replace("-", "")).Hour = 0 And CDate(lblTimeEnd5.Text.Replace("-", "")).Minute < 20) Then
+                If (TimeSpan.Parse(lblTimeEnd5.Text).TotalMinutes < 20) Then
                     lblTimeEnd5.ForeColor = Color.Black
                 End If
             End If
@@ -142,11 +140,11 @@ Partial Public Class frm_OrderSecreen1X
                 lblTimeEnd6.Text = timeDiff.ToString.Replace("-", "")
             End If
             If (lblTimeEnd6.ForeColor <> Color.Red) Then
-                If (CDate(lblTimeEnd6.Text.Replace("-", "")).Hour > 0 Or CDate(lblTimeEnd6.Text.Replace("-", "")).Minute >= 20) Then
+                If (TimeSpan.Parse(lblTimeEnd6.Text).TotalMinutes >= 20) Then
                     lblTimeEnd6.ForeColor = Color.Red
                 End If
             Else
-                If (CDate(lblTimeEnd6.Text.Replace("-", "")).Hour = 0 And CDate(lblTimeEnd6.Text.Replace("-", "")).Minute < 20) Then
+                If (TimeSpan.Parse(lblTimeEnd6.Text).TotalMinutes < 20) Then
                     lblTimeEnd6.ForeColor = Color.Black
                 End If
             End If
@@ -161,11 +159,11 @@ Partial Public Class frm_OrderSecreen1X
                 lblTimeEnd7.Text = timeDiff.ToString.Replace("-", "")
             End If
             If (lblTimeEnd7.ForeColor <> Color.Red) Then
-                If (CDate(lblTimeEnd7.Text.Replace("-", "")).Hour > 0 Or CDate(lblTimeEnd7.Text.Replace("-", "")).Minute >= 20) Then
+                If (TimeSpan.Parse(lblTimeEnd7.Text).TotalMinutes >= 20) Then
                     lblTimeEnd7.ForeColor = Color.Red
                 End If
             Else
-                If (CDate(lblTimeEnd7.Text.Replace("-", "")).Hour = 0 And CDate(lblTimeEnd7.Text.Replace("-", "")).Minute < 20) Then
+                If (TimeSpan.Parse(lblTimeEnd7.Text).TotalMinutes < 20) Then
                     lblTimeEnd7.ForeColor = Color.Black
                 End If
             End If
@@ -180,12 +178,12 @@ Partial Public Class frm_OrderSecreen1X
                 lblTimeEnd8.Text = timeDiff.ToString.Replace("-", "")
             End If
             If (lblTimeEnd8.ForeColor <> Color.Red) Then
-                If (CDate(lblTimeEnd8.Text.Replace("-", "")).Hour > 0 Or CDate(lblTimeEnd8.Text.Replace("-", "")).Minute >= 20) Then
+                If (TimeSpan.Parse(lblTimeEnd8.Text).TotalMinutes >= 20) Then
                     lblTimeEnd8.ForeColor = Color.Red
 
                 End If
             Else
-                If (CDate(lblTimeEnd8.Text.Replace("-", "")).Hour = 0 And CDate(lblTimeEnd8.Text.Replace("-", "")).Minute < 20) Then
+                If (TimeSpan.Parse(lblTimeEnd8.Text).TotalMinutes < 20) Then
                     lblTimeEnd8.ForeColor = Color.Black
 
                 End If
