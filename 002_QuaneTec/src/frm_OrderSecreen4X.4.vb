@@ -159,10 +159,9 @@ Partial Public Class frm_OrderSecreen4X
                 lblTimeEnd1.Text = dd.ToString
             End If
 
-            ' CDate reads the "hh:mm:ss" TimeSpan text as a time of day. Any hour above 0 or 20 or
-            ' more minutes turns the slot red: 00:19:59 stays black, while 00:20:00 and 01:05:00
-            ' are red.
-            If CDate(lblTimeEnd1.Text).Hour > 0 Or CDate(lblTimeEnd1.Text).Minute >= 20 Then
+            ' The elapsed text is read back as a span. 20 minutes or more turns the slot red:
+            ' 00:19:59 stays black, while 00:20:00 and 01:05:00 are red.
+            If TimeSpan.Parse(lblTimeEnd1.Text).TotalMinutes >= 20 Then
                 lblTimeEnd1.ForeColor = Color.Red
             Else
                 lblTimeEnd1.ForeColor = Color.Black
@@ -182,7 +181,7 @@ Partial Public Class frm_OrderSecreen4X
                 lblTimeEnd2.Text = dd.ToString
             End If
 
-            If CDate(lblTimeEnd2.Text).Hour > 0 Or CDate(lblTimeEnd2.Text).Minute >= 20 Then
+            If TimeSpan.Parse(lblTimeEnd2.Text).TotalMinutes >= 20 Then
                 lblTimeEnd2.ForeColor = Color.Red
             Else
                 lblTimeEnd2.ForeColor = Color.Black
@@ -199,7 +198,7 @@ Partial Public Class frm_OrderSecreen4X
                 lblTimeEnd3.Text = dd.ToString
             End If
 
-            If CDate(lblTimeEnd3.Text).Hour > 0 Or CDate(lblTimeEnd3.Text).Minute >= 20 Then
+            If TimeSpan.Parse(lblTimeEnd3.Text).TotalMinutes >= 20 Then
                 lblTimeEnd3.ForeColor = Color.Red
             Else
                 lblTimeEnd3.ForeColor = Color.Black
@@ -217,7 +216,7 @@ Partial Public Class frm_OrderSecreen4X
                 lblTimeEnd4.Text = dd.ToString
             End If
 
-            If CDate(lblTimeEnd4.Text).Hour > 0 Or CDate(lblTimeEnd4.Text).Minute >= 20 Then
+            If TimeSpan.Parse(lblTimeEnd4.Text).TotalMinutes >= 20 Then
                 lblTimeEnd4.ForeColor = Color.Red
             Else
                 lblTimeEnd4.ForeColor = Color.Black
@@ -234,7 +233,7 @@ Partial Public Class frm_OrderSecreen4X
                 lblTimeEnd5.Text = dd.ToString
             End If
 
-            If CDate(lblTimeEnd5.Text).Hour > 0 Or CDate(lblTimeEnd5.Text).Minute >= 20 Then
+            If TimeSpan.Parse(lblTimeEnd5.Text).TotalMinutes >= 20 Then
                 lblTimeEnd5.ForeColor = Color.Red
             Else
                 lblTimeEnd5.ForeColor = Color.Black
@@ -252,7 +251,7 @@ Partial Public Class frm_OrderSecreen4X
                 lblTimeEnd6.Text = dd.ToString
             End If
 
-            If CDate(lblTimeEnd6.Text).Hour > 0 Or CDate(lblTimeEnd6.Text).Minute >= 20 Then
+            If TimeSpan.Parse(lblTimeEnd6.Text).TotalMinutes >= 20 Then
                 lblTimeEnd6.ForeColor = Color.Red
             Else
                 lblTimeEnd6.ForeColor = Color.Black
@@ -270,7 +269,7 @@ Partial Public Class frm_OrderSecreen4X
                 lblTimeEnd7.Text = dd.ToString
             End If
 
-            If CDate(lblTimeEnd7.Text).Hour > 0 Or CDate(lblTimeEnd7.Text).Minute >= 20 Then
+            If TimeSpan.Parse(lblTimeEnd7.Text).TotalMinutes >= 20 Then
                 lblTimeEnd7.ForeColor = Color.Red
             Else
                 lblTimeEnd7.ForeColor = Color.Black
@@ -287,7 +286,7 @@ Partial Public Class frm_OrderSecreen4X
                 lblTimeEnd8.Text = dd.ToString
             End If
 
-            If CDate(lblTimeEnd8.Text).Hour > 0 Or CDate(lblTimeEnd8.Text).Minute >= 20 Then
+            If TimeSpan.Parse(lblTimeEnd8.Text).TotalMinutes >= 20 Then
                 lblTimeEnd8.ForeColor = Color.Red
             Else
                 lblTimeEnd8.ForeColor = Color.Black
