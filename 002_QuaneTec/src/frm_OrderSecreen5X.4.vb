@@ -162,9 +162,9 @@ Partial Public Class frm_OrderSecreen5X
                 Dim tmpts As TimeSpan = New TimeSpan(System.DateTime.Now.Hour - CType(Date.Now.ToShortDateString & " " & lblTimer1.Text, Date).Hour, System.DateTime.Now.Minute - CType(Date.Now.ToShortDateString & " " & lblTimer1.Text, Date).Minute, System.DateTime.Now.Second - CType(Date.Now.ToShortDateString & " " & lblTimer1.Text, Date).Second)
                 lblTimeEnd1.Text = tmpts.ToString
             End If
-            ' The elapsed text is read back as a time of day. Any hour part, or 20 minutes or
-            ' more, turns it red, so 01:05:00 is red as well as 00:20:00.
-            If CType(lblTimeEnd1.Text, Date).Hour > 0 Or CType(lblTimeEnd1.Text, Date).Minute >= 20 Then
+            ' The elapsed text is read back as a span. 20 minutes or more turns it red, so
+            ' 01:05:00 is red as well as 00:20:00.
+            If TimeSpan.Parse(lblTimeEnd1.Text).TotalMinutes >= 20 Then
                 lblTimeEnd1.ForeColor = Color.Red
             Else
                 lblTimeEnd1.ForeColor = Color.Black
@@ -178,7 +178,7 @@ Partial Public Class frm_OrderSecreen5X
                 Dim tmpts As TimeSpan = New TimeSpan(System.DateTime.Now.Hour - CType(Date.Now.ToShortDateString & " " & lblTimer2.Text, Date).Hour, System.DateTime.Now.Minute - CType(Date.Now.ToShortDateString & " " & lblTimer2.Text, Date).Minute, System.DateTime.Now.Second - CType(Date.Now.ToShortDateString & " " & lblTimer2.Text, Date).Second)
                 lblTimeEnd2.Text = tmpts.ToString
             End If
-            If CType(lblTimeEnd2.Text, Date).Hour > 0 Or CType(lblTimeEnd2.Text, Date).Minute >= 20 Then
+            If TimeSpan.Parse(lblTimeEnd2.Text).TotalMinutes >= 20 Then
                 lblTimeEnd2.ForeColor = Color.Red
             Else
                 lblTimeEnd2.ForeColor = Color.Black
@@ -192,7 +192,7 @@ Partial Public Class frm_OrderSecreen5X
                 Dim tmpts As TimeSpan = New TimeSpan(System.DateTime.Now.Hour - CType(Date.Now.ToShortDateString & " " & lblTimer3.Text, Date).Hour, System.DateTime.Now.Minute - CType(Date.Now.ToShortDateString & " " & lblTimer3.Text, Date).Minute, System.DateTime.Now.Second - CType(Date.Now.ToShortDateString & " " & lblTimer3.Text, Date).Second)
                 lblTimeEnd3.Text = tmpts.ToString
             End If
-            If CType(lblTimeEnd3.Text, Date).Hour > 0 Or CType(lblTimeEnd3.Text, Date).Minute >= 20 Then
+            If TimeSpan.Parse(lblTimeEnd3.Text).TotalMinutes >= 20 Then
                 lblTimeEnd3.ForeColor = Color.Red
             Else
                 lblTimeEnd3.ForeColor = Color.Black
@@ -206,7 +206,7 @@ Partial Public Class frm_OrderSecreen5X
                 Dim tmpts As TimeSpan = New TimeSpan(System.DateTime.Now.Hour - CType(Date.Now.ToShortDateString & " " & lblTimer4.Text, Date).Hour, System.DateTime.Now.Minute - CType(Date.Now.ToShortDateString & " " & lblTimer4.Text, Date).Minute, System.DateTime.Now.Second - CType(Date.Now.ToShortDateString & " " & lblTimer4.Text, Date).Second)
                 lblTimeEnd4.Text = tmpts.ToString
             End If
-            If CType(lblTimeEnd4.Text, Date).Hour > 0 Or CType(lblTimeEnd4.Text, Date).Minute >= 20 Then
+            If TimeSpan.Parse(lblTimeEnd4.Text).TotalMinutes >= 20 Then
                 lblTimeEnd4.ForeColor = Color.Red
             Else
                 lblTimeEnd4.ForeColor = Color.Black
@@ -220,7 +220,7 @@ Partial Public Class frm_OrderSecreen5X
                 Dim tmpts As TimeSpan = New TimeSpan(System.DateTime.Now.Hour - CType(Date.Now.ToShortDateString & " " & lblTimer5.Text, Date).Hour, System.DateTime.Now.Minute - CType(Date.Now.ToShortDateString & " " & lblTimer5.Text, Date).Minute, System.DateTime.Now.Second - CType(Date.Now.ToShortDateString & " " & lblTimer5.Text, Date).Second)
                 lblTimeEnd5.Text = tmpts.ToString
             End If
-            If CType(lblTimeEnd5.Text, Date).Hour > 0 Or CType(lblTimeEnd5.Text, Date).Minute >= 20 Then
+            If TimeSpan.Parse(lblTimeEnd5.Text).TotalMinutes >= 20 Then
                 lblTimeEnd5.ForeColor = Color.Red
             Else
                 lblTimeEnd5.ForeColor = Color.Black
@@ -234,7 +234,7 @@ Partial Public Class frm_OrderSecreen5X
                 Dim tmpts As TimeSpan = New TimeSpan(System.DateTime.Now.Hour - CType(Date.Now.ToShortDateString & " " & lblTimer6.Text, Date).Hour, System.DateTime.Now.Minute - CType(Date.Now.ToShortDateString & " " & lblTimer6.Text, Date).Minute, System.DateTime.Now.Second - CType(Date.Now.ToShortDateString & " " & lblTimer6.Text, Date).Second)
                 lblTimeEnd6.Text = tmpts.ToString
             End If
-            If CType(lblTimeEnd6.Text, Date).Hour > 0 Or CType(lblTimeEnd6.Text, Date).Minute >= 20 Then
+            If TimeSpan.Parse(lblTimeEnd6.Text).TotalMinutes >= 20 Then
                 lblTimeEnd6.ForeColor = Color.Red
             Else
                 lblTimeEnd6.ForeColor = Color.Black
@@ -248,7 +248,7 @@ Partial Public Class frm_OrderSecreen5X
                 Dim tmpts As TimeSpan = New TimeSpan(System.DateTime.Now.Hour - CType(Date.Now.ToShortDateString & " " & lblTimer7.Text, Date).Hour, System.DateTime.Now.Minute - CType(Date.Now.ToShortDateString & " " & lblTimer7.Text, Date).Minute, System.DateTime.Now.Second - CType(Date.Now.ToShortDateString & " " & lblTimer7.Text, Date).Second)
                 lblTimeEnd7.Text = tmpts.ToString
             End If
-            If CType(lblTimeEnd7.Text, Date).Hour > 0 Or CType(lblTimeEnd7.Text, Date).Minute >= 20 Then
+            If TimeSpan.Parse(lblTimeEnd7.Text).TotalMinutes >= 20 Then
                 lblTimeEnd7.ForeColor = Color.Red
             Else
                 lblTimeEnd7.ForeColor = Color.Black
@@ -262,7 +262,7 @@ Partial Public Class frm_OrderSecreen5X
                 Dim tmpts As TimeSpan = New TimeSpan(System.DateTime.Now.Hour - CType(Date.Now.ToShortDateString & " " & lblTimer8.Text, Date).Hour, System.DateTime.Now.Minute - CType(Date.Now.ToShortDateString & " " & lblTimer8.Text, Date).Minute, System.DateTime.Now.Second - CType(Date.Now.ToShortDateString & " " & lblTimer8.Text, Date).Second)
                 lblTimeEnd8.Text = tmpts.ToString
             End If
-            If CType(lblTimeEnd8.Text, Date).Hour > 0 Or CType(lblTimeEnd8.Text, Date).Minute >= 20 Then
+            If TimeSpan.Parse(lblTimeEnd8.Text).TotalMinutes >= 20 Then
                 lblTimeEnd8.ForeColor = Color.Red
             Else
                 lblTimeEnd8.ForeColor = Color.Black
