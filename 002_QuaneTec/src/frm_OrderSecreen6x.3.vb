@@ -160,9 +160,9 @@ Partial Public Class frm_OrderSecreen6X
             Else
                 lblTimeEnd1.Text = New TimeSpan(DateTime.Now.Hour - CDate(DateTime.Now.ToShortDateString & " " & lblTimer1.Text).Hour, DateTime.Now.Minute - CDate(Date.Now.ToShortDateString & " " & lblTimer1.Text).Minute, DateTime.Now.Second - CDate(Date.Now.ToShortDateString & " " & lblTimer1.Text).Second).ToString
             End If
-            ' The elapsed text is parsed back as a time of day. Red means at least 20 minutes, so
+            ' The elapsed text is parsed back as a span. Red means at least 20 minutes, so
             ' "00:20:00" turns red and "00:19:59" stays black.
-            If CDate(lblTimeEnd1.Text).Hour > 0 Or CDate(lblTimeEnd1.Text).Minute >= 20 Then
+            If TimeSpan.Parse(lblTimeEnd1.Text).TotalMinutes >= 20 Then
                 lblTimeEnd1.ForeColor = Color.Red
             Else
                 lblTimeEnd1.ForeColor = Color.Black
@@ -175,7 +175,7 @@ Partial Public Class frm_OrderSecreen6X
                 lblTimeEnd2.Text = New TimeSpan(DateTime.Now.Hour - CDate(DateTime.Now.ToShortDateString & " " & lblTimer2.Text).Hour, DateTime.Now.Minute - CDate(Date.Now.ToShortDateString & " " & lblTimer2.Text).Minute, DateTime.Now.Second - CDate(Date.Now.ToShortDateString & " " & lblTimer2.Text).Second).ToString
             End If
 
-            If CDate(lblTimeEnd2.Text).Hour > 0 Or CDate(lblTimeEnd2.Text).Minute >= 20 Then
+            If TimeSpan.Parse(lblTimeEnd2.Text).TotalMinutes >= 20 Then
                 lblTimeEnd2.ForeColor = Color.Red
             Else
                 lblTimeEnd2.ForeColor = Color.Black
@@ -187,7 +187,7 @@ Partial Public Class frm_OrderSecreen6X
             Else
                 lblTimeEnd3.Text = New TimeSpan(DateTime.Now.Hour - CDate(DateTime.Now.ToShortDateString & " " & lblTimer3.Text).Hour, DateTime.Now.Minute - CDate(Date.Now.ToShortDateString & " " & lblTimer3.Text).Minute, DateTime.Now.Second - CDate(Date.Now.ToShortDateString & " " & lblTimer3.Text).Second).ToString
             End If
-            If CDate(lblTimeEnd3.Text).Hour > 0 Or CDate(lblTimeEnd3.Text).Minute >= 20 Then
+            If TimeSpan.Parse(lblTimeEnd3.Text).TotalMinutes >= 20 Then
                 lblTimeEnd3.ForeColor = Color.Red
             Else
                 lblTimeEnd3.ForeColor = Color.Black
@@ -199,7 +199,7 @@ Partial Public Class frm_OrderSecreen6X
             Else
                 lblTimeEnd4.Text = New TimeSpan(DateTime.Now.Hour - CDate(DateTime.Now.ToShortDateString & " " & lblTimer4.Text).Hour, DateTime.Now.Minute - CDate(Date.Now.ToShortDateString & " " & lblTimer4.Text).Minute, DateTime.Now.Second - CDate(Date.Now.ToShortDateString & " " & lblTimer4.Text).Second).ToString
             End If
-            If CDate(lblTimeEnd4.Text).Hour > 0 Or CDate(lblTimeEnd4.Text).Minute >= 20 Then
+            If TimeSpan.Parse(lblTimeEnd4.Text).TotalMinutes >= 20 Then
                 lblTimeEnd4.ForeColor = Color.Red
             Else
                 lblTimeEnd4.ForeColor = Color.Black
@@ -211,7 +211,7 @@ Partial Public Class frm_OrderSecreen6X
             Else
                 lblTimeEnd5.Text = New TimeSpan(DateTime.Now.Hour - CDate(DateTime.Now.ToShortDateString & " " & lblTimer5.Text).Hour, DateTime.Now.Minute - CDate(Date.Now.ToShortDateString & " " & lblTimer5.Text).Minute, DateTime.Now.Second - CDate(Date.Now.ToShortDateString & " " & lblTimer5.Text).Second).ToString
             End If
-            If CDate(lblTimeEnd5.Text).Hour > 0 Or CDate(lblTimeEnd5.Text).Minute >= 20 Then
+            If TimeSpan.Parse(lblTimeEnd5.Text).TotalMinutes >= 20 Then
                 lblTimeEnd5.ForeColor = Color.Red
             Else
                 lblTimeEnd5.ForeColor = Color.Black
@@ -223,7 +223,7 @@ Partial Public Class frm_OrderSecreen6X
             Else
                 lblTimeEnd6.Text = New TimeSpan(DateTime.Now.Hour - CDate(DateTime.Now.ToShortDateString & " " & lblTimer6.Text).Hour, DateTime.Now.Minute - CDate(Date.Now.ToShortDateString & " " & lblTimer6.Text).Minute, DateTime.Now.Second - CDate(Date.Now.ToShortDateString & " " & lblTimer6.Text).Second).ToString
             End If
-            If CDate(lblTimeEnd6.Text).Hour > 0 Or CDate(lblTimeEnd6.Text).Minute >= 20 Then
+            If TimeSpan.Parse(lblTimeEnd6.Text).TotalMinutes >= 20 Then
                 lblTimeEnd6.ForeColor = Color.Red
             Else
                 lblTimeEnd6.ForeColor = Color.Black
@@ -235,7 +235,7 @@ Partial Public Class frm_OrderSecreen6X
             Else
                 lblTimeEnd7.Text = New TimeSpan(DateTime.Now.Hour - CDate(DateTime.Now.ToShortDateString & " " & lblTimer7.Text).Hour, DateTime.Now.Minute - CDate(Date.Now.ToShortDateString & " " & lblTimer7.Text).Minute, DateTime.Now.Second - CDate(Date.Now.ToShortDateString & " " & lblTimer7.Text).Second).ToString
             End If
-            If CDate(lblTimeEnd7.Text).Hour > 0 Or CDate(lblTimeEnd7.Text).Minute >= 20 Then
+            If TimeSpan.Parse(lblTimeEnd7.Text).TotalMinutes >= 20 Then
                 lblTimeEnd7.ForeColor = Color.Red
             Else
                 lblTimeEnd7.ForeColor = Color.Black
@@ -249,7 +249,7 @@ Partial Public Class frm_OrderSecreen6X
                 lblTimeEnd8.Text = New TimeSpan(DateTime.Now.Hour - CDate(DateTime.Now.ToShortDateString & " " & lblTimer8.Text).Hour, DateTime.Now.Minute - CDate(Date.Now.ToShortDateString & " " & lblTimer8.Text).Minute, DateTime.Now.Second - CDate(Date.Now.ToShortDateString & " " & lblTimer8.Text).Second).ToString
             End If
 
-            If CDate(lblTimeEnd8.Text).Hour > 0 Or CDate(lblTimeEnd8.Text).Minute >= 20 Then
+            If TimeSpan.Parse(lblTimeEnd8.Text).TotalMinutes >= 20 Then
                 lblTimeEnd8.ForeColor = Color.Red
             Else
                 lblTimeEnd8.ForeColor = Color.Black
