@@ -136,10 +136,9 @@ Partial Public Class frm_OrderSecreen5X
 
         Catch ex As Exception
         End Try
-        ' If the query throws, the error is dropped and the count comes from whatever
-        ' ds2.Tables(0) already holds.
+        ' A failed query leaves ds2 without a table, which counts 0.
         Dim Count As Integer = 0
-        Count = ds2.Tables(0).Rows.Count
+        If ds2.Tables.Count > 0 Then Count = ds2.Tables(0).Rows.Count
         getCount = Count
     End Function
 
