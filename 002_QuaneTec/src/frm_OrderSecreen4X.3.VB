@@ -47,7 +47,7 @@ Partial Public Class frm_OrderSecreen4X
             Next
             If DirectCast(Me.TableLayoutPanel1.Controls(GBXNAME).Controls(DGVNAME), DataGridView).DisplayedRowCount(False) < DirectCast(Me.TableLayoutPanel1.Controls(GBXNAME).Controls(DGVNAME), DataGridView).RowCount AndAlso DirectCast(Me.TableLayoutPanel1.Controls(GBXNAME).Controls(DGVNAME), DataGridView).Rows(DirectCast(Me.TableLayoutPanel1.Controls(GBXNAME).Controls(DGVNAME), DataGridView).DisplayedRowCount(False)).Index <> DirectCast(Me.TableLayoutPanel1.Controls(GBXNAME).Controls(DGVNAME), DataGridView).Rows(DirectCast(Me.TableLayoutPanel1.Controls(GBXNAME).Controls(DGVNAME), DataGridView).RowCount - 1).Index Then
                 MaxViewRow = DirectCast(Me.TableLayoutPanel1.Controls(GBXNAME).Controls(DGVNAME), DataGridView).DisplayedRowCount(False)
-                Dim GetMax As Integer = DirectCast(Me.TableLayoutPanel1.Controls(GBXNAME).Controls(DGVNAME), DataGridView).Rows(DirectCast(Me.TableLayoutPanel1.Controls(GBXNAME).Controls(DGVNAME), DataGridView).DisplayedRowCount(False)).Cells(2).Value
+                Dim GetMax As Integer = DirectCast(Me.TableLayoutPanel1.Controls(GBXNAME).Controls(DGVNAME), DataGridView).Rows(DirectCast(Me.TableLayoutPanel1.Controls(GBXNAME).Controls(DGVNAME), DataGridView).DisplayedRowCount(False) - 1).Cells(2).Value
                 If DirectCast(Me.TableLayoutPanel1.Controls(GBXNAME).Controls(DGVNAME), DataGridView).Tag = 0 Then
                     ExecuteSlaveQuery("SELECT SlaveInv.Ptoducts_Desc, SlaveInv.Qty,IndexRow FROM SlaveInv INNER JOIN SubCategories ON SlaveInv.Sub_Cat_ID = SubCategories.Sub_Cat_ID LEFT OUTER JOIN Screens ON SubCategories.Secondary_Printer = Screens.ScreenNo WHERE (Screens.ScreenNo = 4) AND Inv_No = " & DirectCast(Me.TableLayoutPanel1.Controls(GBXNAME).Controls(LBLNAME), Label).Tag & " AND IndexRow > " & GetMax & " ORDER BY SubCategories.Sub_Cat_ID ", False)
                 Else
@@ -124,7 +124,7 @@ Partial Public Class frm_OrderSecreen4X
                     End If
                     If ds2.Tables(0).Rows.Count > 0 Then
                         If (ds2.Tables(0).Rows.Count - MaxViewRow - DirectCast(Me.TableLayoutPanel1.Controls(GBXNAME).Controls(DGVNAME), DataGridView).RowCount) > 0 Then
-                            For index = 0 To ds2.Tables(0).Rows.Count - MaxViewRow - DirectCast(Me.TableLayoutPanel1.Controls(GBXNAME).Controls(DGVNAME), DataGridView).RowCount
+                            For index = 0 To ds2.Tables(0).Rows.Count - MaxViewRow - DirectCast(Me.TableLayoutPanel1.Controls(GBXNAME).Controls(DGVNAME), DataGridView).RowCount - 1
                                 ds2.Tables(0).Rows(index).Delete()
                             Next
                         End If
@@ -140,10 +140,10 @@ Partial Public Class frm_OrderSecreen4X
                     ExecuteSelectQuery("SELECT Top(1) * FROM ScreensTransactions WHERE ScreenNo = 4 ORDER BY TransactionDate DESC")
                     If ds3.Tables(0).Rows.Count > 0 Then
                         If ds3.Tables(0).Rows(0)("IsTable").ToString = False Then
-                            ExecuteUpdateQuery("DELETE ScreensTransactions WHERE Invoice_No = " & ds3.Tables(0).Rows(0)("Invoice_No").ToString, False)
+                            ExecuteUpdateQuery("DELETE ScreensTransactions WHERE ScreenNo = 4 AND IsTable = 0 AND Invoice_No = " & ds3.Tables(0).Rows(0)("Invoice_No").ToString, False)
                             ExecuteUpdateQuery("UPDATE MasterInvoice SET ReturnToOrderScreen4 = 1 WHERE (Invoice_No = " & ds3.Tables(0).Rows(0)("Invoice_No").ToString & ")", False)
                         Else
-                            ExecuteUpdateQuery("DELETE ScreensTransactions WHERE TableNo = " & ds3.Tables(0).Rows(0)("TableNo").ToString, False)
+                            ExecuteUpdateQuery("DELETE ScreensTransactions WHERE ScreenNo = 4 AND IsTable = 1 AND Invoice_No = " & ds3.Tables(0).Rows(0)("Invoice_No").ToString & " AND TableNo = " & ds3.Tables(0).Rows(0)("TableNo").ToString, False)
                             ExecuteUpdateQuery("UPDATE TempSlaveTable SET ReturnToOrderScreen4 = 1 WHERE (order_no = " & ds3.Tables(0).Rows(0)("Invoice_No").ToString & " AND Table_No = " & ds3.Tables(0).Rows(0)("TableNo").ToString & ")", False)
                         End If
                     End If
@@ -155,10 +155,10 @@ Partial Public Class frm_OrderSecreen4X
                 ExecuteSelectQuery("SELECT Top(1) * FROM ScreensTransactions WHERE ScreenNo = 4 ORDER BY TransactionDate DESC")
                 If ds3.Tables(0).Rows.Count > 0 Then
                     If ds3.Tables(0).Rows(0)("IsTable").ToString = False Then
-                        ExecuteUpdateQuery("DELETE ScreensTransactions WHERE Invoice_No = " & ds3.Tables(0).Rows(0)("Invoice_No").ToString, False)
+                        ExecuteUpdateQuery("DELETE ScreensTransactions WHERE ScreenNo = 4 AND IsTable = 0 AND Invoice_No = " & ds3.Tables(0).Rows(0)("Invoice_No").ToString, False)
                         ExecuteUpdateQuery("UPDATE MasterInvoice SET ReturnToOrderScreen4 = 1 WHERE (Invoice_No = " & ds3.Tables(0).Rows(0)("Invoice_No").ToString & ")", False)
                     Else
-                        ExecuteUpdateQuery("DELETE ScreensTransactions WHERE TableNo = " & ds3.Tables(0).Rows(0)("TableNo").ToString, False)
+                        ExecuteUpdateQuery("DELETE ScreensTransactions WHERE ScreenNo = 4 AND IsTable = 1 AND Invoice_No = " & ds3.Tables(0).Rows(0)("Invoice_No").ToString & " AND TableNo = " & ds3.Tables(0).Rows(0)("TableNo").ToString, False)
                         ExecuteUpdateQuery("UPDATE TempSlaveTable SET ReturnToOrderScreen4 = 1 WHERE (order_no = " & ds3.Tables(0).Rows(0)("Invoice_No").ToString & " AND Table_No = " & ds3.Tables(0).Rows(0)("TableNo").ToString & ")", False)
                     End If
                     btnExecute_Click()
@@ -167,10 +167,10 @@ Partial Public Class frm_OrderSecreen4X
                     ExecuteSelectQuery("SELECT Top(1) * FROM ScreensTransactions WHERE ScreenNo = 4 ORDER BY TransactionDate DESC")
                     If ds3.Tables(0).Rows.Count > 0 Then
                         If ds3.Tables(0).Rows(0)("IsTable").ToString = False Then
-                            ExecuteUpdateQuery("DELETE ScreensTransactions WHERE Invoice_No = " & ds3.Tables(0).Rows(0)("Invoice_No").ToString, False)
+                            ExecuteUpdateQuery("DELETE ScreensTransactions WHERE ScreenNo = 4 AND IsTable = 0 AND Invoice_No = " & ds3.Tables(0).Rows(0)("Invoice_No").ToString, False)
                             ExecuteUpdateQuery("UPDATE MasterInvoice SET ReturnToOrderScreen4 = 1 WHERE (Invoice_No = " & ds3.Tables(0).Rows(0)("Invoice_No").ToString & ")", False)
                         Else
-                            ExecuteUpdateQuery("DELETE ScreensTransactions WHERE TableNo = " & ds3.Tables(0).Rows(0)("TableNo").ToString, False)
+                            ExecuteUpdateQuery("DELETE ScreensTransactions WHERE ScreenNo = 4 AND IsTable = 1 AND Invoice_No = " & ds3.Tables(0).Rows(0)("Invoice_No").ToString & " AND TableNo = " & ds3.Tables(0).Rows(0)("TableNo").ToString, False)
                             ExecuteUpdateQuery("UPDATE TempSlaveTable SET ReturnToOrderScreen4 = 1 WHERE (order_no = " & ds3.Tables(0).Rows(0)("Invoice_No").ToString & " AND Table_No = " & ds3.Tables(0).Rows(0)("TableNo").ToString & ")", False)
                         End If
                     End If
