@@ -36,6 +36,25 @@ Public Class QuaneTecOrderScreenTests
                       End Sub)
     End Sub
 
+    ' An open table order (TempSlaveTable) with a line of a subcategory sent to screen 1 is shown
+    ' on the screen under its order number, with its line.
+    <Fact>
+    Public Sub OpenTableOrderIsShownOnOrderScreen1()
+        db.Scalar("UPDATE TempSlaveTable SET ReturnToOrderScreen1 = 0")
+        db.Scalar("INSERT INTO SubCategories (Sub_Cat_ID, Sub_Cat_ADesc, Sub_Cat_EDesc, Cat_No, Secondary_Printer, IsVisible, IsCombo, CompID, BranchID) VALUES (88, N'Soup', N'Soup', 1, N'1', 1, 0, 1, 1)")
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_SubCat_No, P_Cat_No, P_Unit_No, P_Tax, P_Price1, P_Cost, P_Current_Qnty, P_IsActive, P_IsVisible, CompID, BranchID) VALUES (N'8801', N'8801', N'Lentil', N'Lentil', 88, 1, 1, 1, 3, 1, 10, 1, 1, 1, 1)")
+        db.Scalar("INSERT INTO TempSlaveTable (Order_No, Table_No, Item_Barcode, Ptoducts_Desc, Sub_Cat_ID, Qty, IndexRow, Sell_Time, ReturnToOrderScreen1) VALUES (75, 12, N'8801', N'Lentil', 88, 1, 1, SYSDATETIME(), 1)")
+        modGame.StartTime = "00:00"
+        modGame.EndTime = "23:59"
+        Screens.OnSta(Sub()
+                          Using screen As New frm_OrderSecreen1X
+                              screen.Show()
+                              Dim shown = Enumerable.Range(1, 8).Select(Function(n) Screens.Find(Of Label)(screen, "LblOrderNo" & n)).Where(Function(l) l.Parent.Visible AndAlso CStr(l.Tag) = "75")
+                              Assert.Equal(1, Assert.Single(shown).Parent.Controls.OfType(Of DataGridView)().Single().RowCount)
+                          End Using
+                      End Sub)
+    End Sub
+
     ' Screen 1, switched on in the order-screen settings (Save, confirmed), is opened by the sales
     ' screen's Screen orders button and shows the open invoice routed to it.
     <Fact>
