@@ -131,6 +131,13 @@ Partial Public Class frm_OrderSecreen1X
                             txt = txt.Substring(0, txt.Length - 5)
                         End If
                     End If
+                    If Not IsNumeric(txt.Trim) Then
+                        If InterfaceLanguage = 1 Then
+                            txt = txt.Substring(0, txt.Length - 6)
+                        Else
+                            txt = txt.Substring(0, txt.Length - 5)
+                        End If
+                    End If
                     ExecuteSlaveQuery(" SELECT   dbo.Products.P_EDesc  + case charindex('-',TempSlaveTable.Ptoducts_Desc,1) when  0 then ' ' else (right(TempSlaveTable.Ptoducts_Desc,  len(TempSlaveTable.Ptoducts_Desc)-charindex('-',TempSlaveTable.Ptoducts_Desc,1))) end as 'Ptoducts_Desc' , " &
                                       "  dbo.TempSlaveTable.Qty, dbo.TempSlaveTable.IndexRow  " &
                                       "FROM         dbo.TempSlaveTable INNER JOIN " &
@@ -240,6 +247,13 @@ Partial Public Class frm_OrderSecreen1X
                             txt = txt.Substring(0, txt.Length - 5)
                         End If
                     End If
+                    If Not IsNumeric(txt.Trim) Then
+                        If InterfaceLanguage = 1 Then
+                            txt = txt.Substring(0, txt.Length - 6)
+                        Else
+                            txt = txt.Substring(0, txt.Length - 5)
+                        End If
+                    End If
 
                     MaxAllRow = ReturnSlaveDetails("SELECT COUNT(*) FROM TempSlaveTable INNER JOIN " &
                                                    "SubCategories ON TempSlaveTable.Sub_Cat_ID = SubCategories.Sub_Cat_ID LEFT OUTER JOIN " &
@@ -264,6 +278,13 @@ Partial Public Class frm_OrderSecreen1X
                         LblCustNametxt = CType(TableLayoutPanel1.Controls.Item(gpName).Controls.Item(LblCustName), Label).Text
 
                         Dim txt As String = LblCustNametxt.Substring(5, LblCustNametxt.Length - 5)
+                        If Not IsNumeric(txt.Trim) Then
+                            If InterfaceLanguage = 1 Then
+                                txt = txt.Substring(0, txt.Length - 6)
+                            Else
+                                txt = txt.Substring(0, txt.Length - 5)
+                            End If
+                        End If
                         If Not IsNumeric(txt.Trim) Then
                             If InterfaceLanguage = 1 Then
                                 txt = txt.Substring(0, txt.Length - 6)
