@@ -54,6 +54,7 @@ Partial Public Class frm_OrderSecreen4X
                     Dim NoStr As String = DirectCast(Me.TableLayoutPanel1.Controls(GBXNAME).Controls(LBLNAME2), Label).Text
                     Dim No As String = NoStr.Substring(5, NoStr.Length - 5)
                     If Not IsNumeric(No.Trim) Then No = No.Substring(0, No.Length - 5)
+                    If Not IsNumeric(No.Trim) Then No = No.Substring(0, No.Length - 5)
                     ExecuteSlaveQuery("SELECT TempSlaveTable.Ptoducts_Desc, TempSlaveTable.Qty,TempSlaveTable.IndexRow FROM TempSlaveTable INNER JOIN SubCategories ON TempSlaveTable.Sub_Cat_ID = SubCategories.Sub_Cat_ID LEFT OUTER JOIN Screens ON SubCategories.Secondary_Printer = Screens.ScreenNo WHERE (Screens.ScreenNo = 4) AND TempSlaveTable.Table_No = " & No & " AND TempSlaveTable.Order_No = " & DirectCast(Me.TableLayoutPanel1.Controls(GBXNAME).Controls(LBLNAME), Label).Tag & " AND IndexRow > " & GetMax & " ORDER BY SubCategories.Sub_Cat_ID ", False)
                 End If
                 If ds2.Tables(0).Rows.Count > 0 Then
@@ -111,6 +112,7 @@ Partial Public Class frm_OrderSecreen4X
                     Dim NoStr As String = DirectCast(Me.TableLayoutPanel1.Controls(GBXNAME).Controls(LBLNAME2), Label).Text
                     Dim No As String = NoStr.Substring(5, NoStr.Length - 5)
                     If Not IsNumeric(No.Trim) Then No = No.Substring(0, No.Length - 5)
+                    If Not IsNumeric(No.Trim) Then No = No.Substring(0, No.Length - 5)
                     MaxAllRow = ReturnSlaveDetails("SELECT COUNT(*) FROM TempSlaveTable INNER JOIN SubCategories ON TempSlaveTable.Sub_Cat_ID = SubCategories.Sub_Cat_ID LEFT OUTER JOIN Screens ON SubCategories.Secondary_Printer = Screens.ScreenNo WHERE (Screens.ScreenNo = 4) AND order_no = " & DirectCast(Me.TableLayoutPanel1.Controls(GBXNAME).Controls(LBLNAME), Label).Tag & " AND Table_No = " & No)
                 End If
                 If DirectCast(Me.TableLayoutPanel1.Controls(GBXNAME).Controls(DGVNAME), DataGridView).RowCount <> MaxAllRow And DirectCast(Me.TableLayoutPanel1.Controls(GBXNAME).Controls(DGVNAME), DataGridView).RowCount <> 0 Then
@@ -119,6 +121,7 @@ Partial Public Class frm_OrderSecreen4X
                     Else
                         Dim NoStr As String = DirectCast(Me.TableLayoutPanel1.Controls(GBXNAME).Controls(LBLNAME2), Label).Text
                         Dim No As String = NoStr.Substring(5, NoStr.Length - 5)
+                        If Not IsNumeric(No.Trim) Then No = No.Substring(0, No.Length - 5)
                         If Not IsNumeric(No.Trim) Then No = No.Substring(0, No.Length - 5)
                         ExecuteSlaveQuery("SELECT TempSlaveTable.Ptoducts_Desc, TempSlaveTable.Qty,TempSlaveTable.IndexRow FROM TempSlaveTable INNER JOIN SubCategories ON TempSlaveTable.Sub_Cat_ID = SubCategories.Sub_Cat_ID LEFT OUTER JOIN Screens ON SubCategories.Secondary_Printer = Screens.ScreenNo WHERE (Screens.ScreenNo = 4) AND TempSlaveTable.Table_No = " & No & " AND TempSlaveTable.Order_No = " & DirectCast(Me.TableLayoutPanel1.Controls(GBXNAME).Controls(LBLNAME), Label).Tag & "  ORDER BY SubCategories.Sub_Cat_ID ", False)
                     End If
