@@ -78,10 +78,13 @@ Partial Public Class frm_OrderSecreen5X
                     Else
                         Dim testStr As String = CType(TableLayoutPanel1.Controls.Item(strGbxOrderNo).Controls(strLblCustName), Label).Text
                         ' The first five characters of the customer label are dropped to reach the
-                        ' table number. If the rest is not numeric, five more are cut from its
-                        ' end. Example: a 12-character label leaves 7 characters, then 2. A label
-                        ' under five characters throws.
+                        ' table number. While the rest is not numeric, five more are cut from its
+                        ' end, at most twice. Example: a 12-character label leaves 7 characters,
+                        ' then 2. A label under five characters throws.
                         Dim LblTableNoStr1 As String = testStr.Substring(5, testStr.Length - 5)
+                        If IsNumeric(LblTableNoStr1.Trim) = False Then
+                            LblTableNoStr1 = LblTableNoStr1.Substring(0, LblTableNoStr1.Length - 5)
+                        End If
                         If IsNumeric(LblTableNoStr1.Trim) = False Then
                             LblTableNoStr1 = LblTableNoStr1.Substring(0, LblTableNoStr1.Length - 5)
                         End If
@@ -108,8 +111,8 @@ Partial Public Class frm_OrderSecreen5X
                             If IsNumeric(LblTableNoStr1.Trim) = False Then
                                 LblTableNoStr1 = LblTableNoStr1.Substring(0, LblTableNoStr1.Length - 5)
                             End If
-                            ' This branch trims a second time, so up to ten trailing characters
-                            ' can go. The paging branches trim only once.
+                            ' Each branch trims up to twice, so up to ten trailing characters can
+                            ' go.
                             If IsNumeric(LblTableNoStr1.Trim) = False Then
                                 LblTableNoStr1 = LblTableNoStr1.Substring(0, LblTableNoStr1.Length - 5)
                             End If
@@ -193,6 +196,9 @@ Partial Public Class frm_OrderSecreen5X
                     If IsNumeric(LblTableNoStr1.Trim) = False Then
                         LblTableNoStr1 = LblTableNoStr1.Substring(0, LblTableNoStr1.Length - 5)
                     End If
+                    If IsNumeric(LblTableNoStr1.Trim) = False Then
+                        LblTableNoStr1 = LblTableNoStr1.Substring(0, LblTableNoStr1.Length - 5)
+                    End If
                     MaxAllRow = ReturnSlaveDetails("SELECT COUNT(*) FROM TempSlaveTable INNER JOIN SubCategories ON TempSlaveTable.Sub_Cat_ID = SubCategories.Sub_Cat_ID LEFT OUTER JOIN Screens ON SubCategories.Secondary_Printer = Screens.ScreenNo WHERE (Screens.ScreenNo = 5) AND order_no = " & CType(TableLayoutPanel1.Controls.Item(strGbxOrderNo).Controls(StrLblOrderNo), Label).Tag & " AND Table_No = " & TableNoLiteral(LblTableNoStr1) & "")
                 End If
 
@@ -203,6 +209,9 @@ Partial Public Class frm_OrderSecreen5X
                     Else
                         Dim testStr As String = CType(TableLayoutPanel1.Controls.Item(strGbxOrderNo).Controls(LblcustNAmeSTR), Label).Text
                         Dim LblTableNoStr1 As String = testStr.Substring(5, testStr.Length - 5)
+                        If IsNumeric(LblTableNoStr1.Trim) = False Then
+                            LblTableNoStr1 = LblTableNoStr1.Substring(0, LblTableNoStr1.Length - 5)
+                        End If
                         If IsNumeric(LblTableNoStr1.Trim) = False Then
                             LblTableNoStr1 = LblTableNoStr1.Substring(0, LblTableNoStr1.Length - 5)
                         End If
