@@ -46,6 +46,9 @@ Partial Public Class frm_OrderSecreen6X
                     If Not IsNumeric(LabelText.Trim) Then
                         LabelText = LabelText.Substring(0, LabelText.Length - 5)
                     End If
+                    If Not IsNumeric(LabelText.Trim) Then
+                        LabelText = LabelText.Substring(0, LabelText.Length - 5)
+                    End If
                     ExecuteSlaveQuery("SELECT TempSlaveTable.Ptoducts_Desc, TempSlaveTable.Qty,TempSlaveTable.IndexRow FROM TempSlaveTable INNER JOIN SubCategories ON TempSlaveTable.Sub_Cat_ID = SubCategories.Sub_Cat_ID LEFT OUTER JOIN Screens ON SubCategories.Secondary_Printer = Screens.ScreenNo WHERE (Screens.ScreenNo = 6) AND TempSlaveTable.Table_No = " & LabelText & " AND TempSlaveTable.Order_No = " & CType(TableLayoutPanel1.Controls(CurrentGbxName).Controls(CurrentLblOrderNo), Label).Tag & " AND IndexRow >= " & LasrViewIndex & " ORDER BY SubCategories.Sub_Cat_ID ", False)
                 End If
 
@@ -118,6 +121,9 @@ Partial Public Class frm_OrderSecreen6X
                     If Not IsNumeric(LabelText.Trim) Then
                         LabelText = LabelText.Substring(0, LabelText.Length - 5)
                     End If
+                    If Not IsNumeric(LabelText.Trim) Then
+                        LabelText = LabelText.Substring(0, LabelText.Length - 5)
+                    End If
                     MaxAllRow = ReturnSlaveDetails("SELECT COUNT(*) FROM TempSlaveTable INNER JOIN SubCategories ON TempSlaveTable.Sub_Cat_ID = SubCategories.Sub_Cat_ID LEFT OUTER JOIN Screens ON SubCategories.Secondary_Printer = Screens.ScreenNo WHERE (Screens.ScreenNo = 6) AND order_no = " & CType(TableLayoutPanel1.Controls(CurrentGbxName).Controls(CurrentLblOrderNo), Label).Tag & " AND Table_No = " & LabelText)
                 End If
 
@@ -128,6 +134,9 @@ Partial Public Class frm_OrderSecreen6X
                     Else
                         Dim LabelStr As String = CType(TableLayoutPanel1.Controls(CurrentGbxName).Controls(CurrentLblCustName), Label).Text
                         Dim LabelText As String = LabelStr.Substring(5, LabelStr.Length - 5)
+                        If Not IsNumeric(LabelText.Trim) Then
+                            LabelText = LabelText.Substring(0, LabelText.Length - 5)
+                        End If
                         If Not IsNumeric(LabelText.Trim) Then
                             LabelText = LabelText.Substring(0, LabelText.Length - 5)
                         End If
