@@ -47,15 +47,19 @@ Partial Public Class frm_OrderSecreen4X
             Next
             If DirectCast(Me.TableLayoutPanel1.Controls(GBXNAME).Controls(DGVNAME), DataGridView).DisplayedRowCount(False) < DirectCast(Me.TableLayoutPanel1.Controls(GBXNAME).Controls(DGVNAME), DataGridView).RowCount AndAlso DirectCast(Me.TableLayoutPanel1.Controls(GBXNAME).Controls(DGVNAME), DataGridView).Rows(DirectCast(Me.TableLayoutPanel1.Controls(GBXNAME).Controls(DGVNAME), DataGridView).DisplayedRowCount(False)).Index <> DirectCast(Me.TableLayoutPanel1.Controls(GBXNAME).Controls(DGVNAME), DataGridView).Rows(DirectCast(Me.TableLayoutPanel1.Controls(GBXNAME).Controls(DGVNAME), DataGridView).RowCount - 1).Index Then
                 MaxViewRow = DirectCast(Me.TableLayoutPanel1.Controls(GBXNAME).Controls(DGVNAME), DataGridView).DisplayedRowCount(False)
-                Dim GetMax As Integer = DirectCast(Me.TableLayoutPanel1.Controls(GBXNAME).Controls(DGVNAME), DataGridView).Rows(DirectCast(Me.TableLayoutPanel1.Controls(GBXNAME).Controls(DGVNAME), DataGridView).DisplayedRowCount(False) - 1).Cells(2).Value
+                Dim UnseenRows As New System.Collections.Generic.List(Of String)
+                For RowNo As Integer = DirectCast(Me.TableLayoutPanel1.Controls(GBXNAME).Controls(DGVNAME), DataGridView).DisplayedRowCount(False) To DirectCast(Me.TableLayoutPanel1.Controls(GBXNAME).Controls(DGVNAME), DataGridView).RowCount - 1
+                    UnseenRows.Add(CLng(DirectCast(Me.TableLayoutPanel1.Controls(GBXNAME).Controls(DGVNAME), DataGridView).Rows(RowNo).Cells(2).Value).ToString())
+                Next
+                Dim UnseenIndexRows As String = String.Join(",", UnseenRows)
                 If DirectCast(Me.TableLayoutPanel1.Controls(GBXNAME).Controls(DGVNAME), DataGridView).Tag = 0 Then
-                    ExecuteSlaveQuery("SELECT SlaveInv.Ptoducts_Desc, SlaveInv.Qty,IndexRow FROM SlaveInv INNER JOIN SubCategories ON SlaveInv.Sub_Cat_ID = SubCategories.Sub_Cat_ID LEFT OUTER JOIN Screens ON SubCategories.Secondary_Printer = Screens.ScreenNo WHERE (Screens.ScreenNo = 4) AND Inv_No = " & DirectCast(Me.TableLayoutPanel1.Controls(GBXNAME).Controls(LBLNAME), Label).Tag & " AND IndexRow > " & GetMax & " ORDER BY SubCategories.Sub_Cat_ID ", False)
+                    ExecuteSlaveQuery("SELECT SlaveInv.Ptoducts_Desc, SlaveInv.Qty,IndexRow FROM SlaveInv INNER JOIN SubCategories ON SlaveInv.Sub_Cat_ID = SubCategories.Sub_Cat_ID LEFT OUTER JOIN Screens ON SubCategories.Secondary_Printer = Screens.ScreenNo WHERE (Screens.ScreenNo = 4) AND Inv_No = " & DirectCast(Me.TableLayoutPanel1.Controls(GBXNAME).Controls(LBLNAME), Label).Tag & " AND IndexRow IN (" & UnseenIndexRows & ") ORDER BY SubCategories.Sub_Cat_ID ", False)
                 Else
                     Dim NoStr As String = DirectCast(Me.TableLayoutPanel1.Controls(GBXNAME).Controls(LBLNAME2), Label).Text
                     Dim No As String = NoStr.Substring(5, NoStr.Length - 5)
                     If Not IsNumeric(No.Trim) Then No = No.Substring(0, No.Length - 5)
                     If Not IsNumeric(No.Trim) Then No = No.Substring(0, No.Length - 5)
-                    ExecuteSlaveQuery("SELECT TempSlaveTable.Ptoducts_Desc, TempSlaveTable.Qty,TempSlaveTable.IndexRow FROM TempSlaveTable INNER JOIN SubCategories ON TempSlaveTable.Sub_Cat_ID = SubCategories.Sub_Cat_ID LEFT OUTER JOIN Screens ON SubCategories.Secondary_Printer = Screens.ScreenNo WHERE (Screens.ScreenNo = 4) AND TempSlaveTable.Table_No = " & No & " AND TempSlaveTable.Order_No = " & DirectCast(Me.TableLayoutPanel1.Controls(GBXNAME).Controls(LBLNAME), Label).Tag & " AND IndexRow > " & GetMax & " ORDER BY SubCategories.Sub_Cat_ID ", False)
+                    ExecuteSlaveQuery("SELECT TempSlaveTable.Ptoducts_Desc, TempSlaveTable.Qty,TempSlaveTable.IndexRow FROM TempSlaveTable INNER JOIN SubCategories ON TempSlaveTable.Sub_Cat_ID = SubCategories.Sub_Cat_ID LEFT OUTER JOIN Screens ON SubCategories.Secondary_Printer = Screens.ScreenNo WHERE (Screens.ScreenNo = 4) AND TempSlaveTable.Table_No = " & No & " AND TempSlaveTable.Order_No = " & DirectCast(Me.TableLayoutPanel1.Controls(GBXNAME).Controls(LBLNAME), Label).Tag & " AND IndexRow IN (" & UnseenIndexRows & ") ORDER BY SubCategories.Sub_Cat_ID ", False)
                 End If
                 If ds2.Tables(0).Rows.Count > 0 Then
                     DirectCast(Me.TableLayoutPanel1.Controls(GBXNAME).Controls(DGVNAME), DataGridView).DataSource = ds2.Tables(0)
