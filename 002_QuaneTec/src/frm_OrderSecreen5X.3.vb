@@ -68,13 +68,17 @@ Partial Public Class frm_OrderSecreen5X
                 If CType(TableLayoutPanel1.Controls.Item(strGbxOrderNo).Controls(strDgvOrderNo), DataGridView).Rows(CType(TableLayoutPanel1.Controls.Item(strGbxOrderNo).Controls(strDgvOrderNo), DataGridView).DisplayedRowCount(False) - 1).Index <> CType(TableLayoutPanel1.Controls.Item(strGbxOrderNo).Controls(strDgvOrderNo), DataGridView).Rows(CType(TableLayoutPanel1.Controls.Item(strGbxOrderNo).Controls(strDgvOrderNo), DataGridView).RowCount - 1).Index Then
                     MaxViewRow = CType(TableLayoutPanel1.Controls.Item(strGbxOrderNo).Controls(strDgvOrderNo), DataGridView).DisplayedRowCount(False)
                     ' Cell 2 is IndexRow, the third column of both item queries. The next page is
-                    ' queried for IndexRow values above this one.
-                    Dim LastIndexRow As Integer = CType(TableLayoutPanel1.Controls.Item(strGbxOrderNo).Controls(strDgvOrderNo), DataGridView).Rows(CType(TableLayoutPanel1.Controls.Item(strGbxOrderNo).Controls(strDgvOrderNo), DataGridView).DisplayedRowCount(False) - 1).Cells(2).Value
+                    ' queried for the rows not fully shown, in the grid's subcategory order.
+                    Dim UnseenRows As New System.Collections.Generic.List(Of String)
+                    For RowNo As Integer = CType(TableLayoutPanel1.Controls.Item(strGbxOrderNo).Controls(strDgvOrderNo), DataGridView).DisplayedRowCount(False) To CType(TableLayoutPanel1.Controls.Item(strGbxOrderNo).Controls(strDgvOrderNo), DataGridView).RowCount - 1
+                        UnseenRows.Add(CLng(CType(TableLayoutPanel1.Controls.Item(strGbxOrderNo).Controls(strDgvOrderNo), DataGridView).Rows(RowNo).Cells(2).Value).ToString())
+                    Next
+                    Dim UnseenIndexRows As String = String.Join(",", UnseenRows)
                     ' Grid Tag 0 marks an invoice order, read from SlaveInv by Inv_No. Any other
                     ' value marks a table order, read from TempSlaveTable by table and order
                     ' number.
                     If CType(TableLayoutPanel1.Controls.Item(strGbxOrderNo).Controls(strDgvOrderNo), DataGridView).Tag = 0 Then
-                        ExecuteSlaveQuery("SELECT SlaveInv.Ptoducts_Desc, SlaveInv.Qty,IndexRow FROM SlaveInv INNER JOIN SubCategories ON SlaveInv.Sub_Cat_ID = SubCategories.Sub_Cat_ID LEFT OUTER JOIN Screens ON SubCategories.Secondary_Printer = Screens.ScreenNo WHERE (Screens.ScreenNo = 5) AND Inv_No = " & CType(TableLayoutPanel1.Controls.Item(strGbxOrderNo).Controls(StrLblOrderNo), Label).Tag & " AND IndexRow > " & CType(LastIndexRow, Integer) & " ORDER BY SubCategories.Sub_Cat_ID ", False)
+                        ExecuteSlaveQuery("SELECT SlaveInv.Ptoducts_Desc, SlaveInv.Qty,IndexRow FROM SlaveInv INNER JOIN SubCategories ON SlaveInv.Sub_Cat_ID = SubCategories.Sub_Cat_ID LEFT OUTER JOIN Screens ON SubCategories.Secondary_Printer = Screens.ScreenNo WHERE (Screens.ScreenNo = 5) AND Inv_No = " & CType(TableLayoutPanel1.Controls.Item(strGbxOrderNo).Controls(StrLblOrderNo), Label).Tag & " AND IndexRow IN (" & UnseenIndexRows & ") ORDER BY SubCategories.Sub_Cat_ID ", False)
                     Else
                         Dim testStr As String = CType(TableLayoutPanel1.Controls.Item(strGbxOrderNo).Controls(strLblCustName), Label).Text
                         ' The first five characters of the customer label are dropped to reach the
@@ -88,7 +92,7 @@ Partial Public Class frm_OrderSecreen5X
                         If IsNumeric(LblTableNoStr1.Trim) = False Then
                             LblTableNoStr1 = LblTableNoStr1.Substring(0, LblTableNoStr1.Length - 5)
                         End If
-                        ExecuteSlaveQuery("SELECT TempSlaveTable.Ptoducts_Desc, TempSlaveTable.Qty,TempSlaveTable.IndexRow FROM TempSlaveTable INNER JOIN SubCategories ON TempSlaveTable.Sub_Cat_ID = SubCategories.Sub_Cat_ID LEFT OUTER JOIN Screens ON SubCategories.Secondary_Printer = Screens.ScreenNo WHERE (Screens.ScreenNo = 5) AND TempSlaveTable.Table_No = " & TableNoLiteral(LblTableNoStr1) & " AND TempSlaveTable.Order_No = " & CType(TableLayoutPanel1.Controls.Item(strGbxOrderNo).Controls(StrLblOrderNo), Label).Tag & " AND IndexRow > " & CType(LastIndexRow, Integer) & " ORDER BY SubCategories.Sub_Cat_ID ", False)
+                        ExecuteSlaveQuery("SELECT TempSlaveTable.Ptoducts_Desc, TempSlaveTable.Qty,TempSlaveTable.IndexRow FROM TempSlaveTable INNER JOIN SubCategories ON TempSlaveTable.Sub_Cat_ID = SubCategories.Sub_Cat_ID LEFT OUTER JOIN Screens ON SubCategories.Secondary_Printer = Screens.ScreenNo WHERE (Screens.ScreenNo = 5) AND TempSlaveTable.Table_No = " & TableNoLiteral(LblTableNoStr1) & " AND TempSlaveTable.Order_No = " & CType(TableLayoutPanel1.Controls.Item(strGbxOrderNo).Controls(StrLblOrderNo), Label).Tag & " AND IndexRow IN (" & UnseenIndexRows & ") ORDER BY SubCategories.Sub_Cat_ID ", False)
                     End If
 
                     ' An empty next page leaves the grid on its current rows.
