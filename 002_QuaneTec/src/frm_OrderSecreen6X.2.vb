@@ -37,9 +37,13 @@ Partial Public Class frm_OrderSecreen6X
             Next
             If CType(TableLayoutPanel1.Controls(CurrentGbxName).Controls(CurrentDgvOrderNo), DataGridView).DisplayedRowCount(False) < CType(TableLayoutPanel1.Controls(CurrentGbxName).Controls(CurrentDgvOrderNo), DataGridView).RowCount AndAlso Not CType(TableLayoutPanel1.Controls(CurrentGbxName).Controls(CurrentDgvOrderNo), DataGridView).Rows(CType(TableLayoutPanel1.Controls(CurrentGbxName).Controls(CurrentDgvOrderNo), DataGridView).DisplayedRowCount(False)).Index = CType(TableLayoutPanel1.Controls(CurrentGbxName).Controls(CurrentDgvOrderNo), DataGridView).Rows(CType(TableLayoutPanel1.Controls(CurrentGbxName).Controls(CurrentDgvOrderNo), DataGridView).RowCount - 1).Index Then
                 MaxViewRow = CType(TableLayoutPanel1.Controls(CurrentGbxName).Controls(CurrentDgvOrderNo), DataGridView).DisplayedRowCount(False)
-                Dim LasrViewIndex As Integer = CType(CType(TableLayoutPanel1.Controls(CurrentGbxName).Controls(CurrentDgvOrderNo), DataGridView).Rows(CType(TableLayoutPanel1.Controls(CurrentGbxName).Controls(CurrentDgvOrderNo), DataGridView).DisplayedRowCount(False)).Cells(2).Value, Integer)
+                Dim UnseenRows As New System.Collections.Generic.List(Of String)
+                For RowNo As Integer = CType(TableLayoutPanel1.Controls(CurrentGbxName).Controls(CurrentDgvOrderNo), DataGridView).DisplayedRowCount(False) To CType(TableLayoutPanel1.Controls(CurrentGbxName).Controls(CurrentDgvOrderNo), DataGridView).RowCount - 1
+                    UnseenRows.Add(CLng(CType(TableLayoutPanel1.Controls(CurrentGbxName).Controls(CurrentDgvOrderNo), DataGridView).Rows(RowNo).Cells(2).Value).ToString())
+                Next
+                Dim UnseenIndexRows As String = String.Join(",", UnseenRows)
                 If CType(TableLayoutPanel1.Controls(CurrentGbxName).Controls(CurrentDgvOrderNo), DataGridView).Tag = 0 Then
-                    ExecuteSlaveQuery("SELECT SlaveInv.Ptoducts_Desc, SlaveInv.Qty,IndexRow FROM SlaveInv INNER JOIN SubCategories ON SlaveInv.Sub_Cat_ID = SubCategories.Sub_Cat_ID LEFT OUTER JOIN Screens ON SubCategories.Secondary_Printer = Screens.ScreenNo WHERE (Screens.ScreenNo = 6) AND Inv_No = " & CType(TableLayoutPanel1.Controls(CurrentGbxName).Controls(CurrentLblOrderNo), Label).Tag & " AND IndexRow >= " & LasrViewIndex & " ORDER BY SubCategories.Sub_Cat_ID ", False)
+                    ExecuteSlaveQuery("SELECT SlaveInv.Ptoducts_Desc, SlaveInv.Qty,IndexRow FROM SlaveInv INNER JOIN SubCategories ON SlaveInv.Sub_Cat_ID = SubCategories.Sub_Cat_ID LEFT OUTER JOIN Screens ON SubCategories.Secondary_Printer = Screens.ScreenNo WHERE (Screens.ScreenNo = 6) AND Inv_No = " & CType(TableLayoutPanel1.Controls(CurrentGbxName).Controls(CurrentLblOrderNo), Label).Tag & " AND IndexRow IN (" & UnseenIndexRows & ") ORDER BY SubCategories.Sub_Cat_ID ", False)
                 Else
                     Dim LabelStr As String = CType(TableLayoutPanel1.Controls(CurrentGbxName).Controls(CurrentLblCustName), Label).Text
                     Dim LabelText As String = LabelStr.Substring(5, LabelStr.Length - 5)
@@ -49,7 +53,7 @@ Partial Public Class frm_OrderSecreen6X
                     If Not IsNumeric(LabelText.Trim) Then
                         LabelText = LabelText.Substring(0, LabelText.Length - 5)
                     End If
-                    ExecuteSlaveQuery("SELECT TempSlaveTable.Ptoducts_Desc, TempSlaveTable.Qty,TempSlaveTable.IndexRow FROM TempSlaveTable INNER JOIN SubCategories ON TempSlaveTable.Sub_Cat_ID = SubCategories.Sub_Cat_ID LEFT OUTER JOIN Screens ON SubCategories.Secondary_Printer = Screens.ScreenNo WHERE (Screens.ScreenNo = 6) AND TempSlaveTable.Table_No = " & LabelText & " AND TempSlaveTable.Order_No = " & CType(TableLayoutPanel1.Controls(CurrentGbxName).Controls(CurrentLblOrderNo), Label).Tag & " AND IndexRow >= " & LasrViewIndex & " ORDER BY SubCategories.Sub_Cat_ID ", False)
+                    ExecuteSlaveQuery("SELECT TempSlaveTable.Ptoducts_Desc, TempSlaveTable.Qty,TempSlaveTable.IndexRow FROM TempSlaveTable INNER JOIN SubCategories ON TempSlaveTable.Sub_Cat_ID = SubCategories.Sub_Cat_ID LEFT OUTER JOIN Screens ON SubCategories.Secondary_Printer = Screens.ScreenNo WHERE (Screens.ScreenNo = 6) AND TempSlaveTable.Table_No = " & LabelText & " AND TempSlaveTable.Order_No = " & CType(TableLayoutPanel1.Controls(CurrentGbxName).Controls(CurrentLblOrderNo), Label).Tag & " AND IndexRow IN (" & UnseenIndexRows & ") ORDER BY SubCategories.Sub_Cat_ID ", False)
                 End If
 
 
