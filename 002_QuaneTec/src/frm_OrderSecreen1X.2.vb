@@ -140,11 +140,11 @@ Partial Public Class frm_OrderSecreen1X
                                 CType(Me.TableLayoutPanel1.Controls(gbxName).Controls(lblOrderNoName), Label).BackColor = Color.LightBlue()
                                 CType(Me.TableLayoutPanel1.Controls(gbxName).Controls(lblCustName), Label).BackColor = Color.LightBlue()
                                 Custname = ds.Tables(0).Rows(i)("Cust_Name").ToString & " "
-                                ' A value over 100 is shown minus its whole ten-thousands, for
-                                ' example 30012 becomes 30012 - 3 = 30009. Values of 100 or less
+                                ' A value over 100 has its ten-thousands prefix removed, for
+                                ' example 30012 Mod 10000 = 12. Values of 100 or less
                                 ' are shown as stored. A non-numeric value gives Val 0, so its raw
                                 ' text is shown.
-                                CType(Me.TableLayoutPanel1.Controls(gbxName).Controls(lblOrderNoName), Label).Text = IIf(Val(ds.Tables(0).Rows(i)(5).ToString) > 100, Val(ds.Tables(0).Rows(i)(5).ToString) - (Val(ds.Tables(0).Rows(i)(5).ToString) \ 10000), ds.Tables(0).Rows(i)(5).ToString)
+                                CType(Me.TableLayoutPanel1.Controls(gbxName).Controls(lblOrderNoName), Label).Text = IIf(Val(ds.Tables(0).Rows(i)(5).ToString) > 100, Val(ds.Tables(0).Rows(i)(5).ToString) Mod 10000, ds.Tables(0).Rows(i)(5).ToString)
                                 ' The Tag keeps the invoice number (column 0), whatever text the
                                 ' label shows.
                                 CType(Me.TableLayoutPanel1.Controls(gbxName).Controls(lblOrderNoName), Label).Tag = ds.Tables(0).Rows(i)(0).ToString
@@ -155,7 +155,7 @@ Partial Public Class frm_OrderSecreen1X
                                 CType(Me.TableLayoutPanel1.Controls(gbxName).Controls(lblCustName), Label).BackColor = Color.LightPink()
                                 If ds.Tables(0).Rows(i)(4).ToString = "0" Then
                                     Custname = ds.Tables(0).Rows(i)("Cust_Name").ToString & " "
-                                    CType(Me.TableLayoutPanel1.Controls(gbxName).Controls(lblOrderNoName), Label).Text = IIf(Val(ds.Tables(0).Rows(i)(5).ToString) > 100, Val(ds.Tables(0).Rows(i)(5).ToString) - (Val(ds.Tables(0).Rows(i)(5).ToString) \ 10000), ds.Tables(0).Rows(i)(5).ToString)
+                                    CType(Me.TableLayoutPanel1.Controls(gbxName).Controls(lblOrderNoName), Label).Text = IIf(Val(ds.Tables(0).Rows(i)(5).ToString) > 100, Val(ds.Tables(0).Rows(i)(5).ToString) Mod 10000, ds.Tables(0).Rows(i)(5).ToString)
                                     CType(Me.TableLayoutPanel1.Controls(gbxName).Controls(lblOrderNoName), Label).Tag = ds.Tables(0).Rows(i)(0).ToString
                                 Else
                                     If ds.Tables(0).Rows(i)("StatusType").ToString = 2 Then
@@ -198,7 +198,7 @@ Partial Public Class frm_OrderSecreen1X
                                 CType(Me.TableLayoutPanel1.Controls(gbxName).Controls(lblCustName), Label).BackColor = Color.LimeGreen()
 
                                 Custname = ds.Tables(0).Rows(i)("Cust_Name").ToString & " "
-                                CType(Me.TableLayoutPanel1.Controls(gbxName).Controls(lblOrderNoName), Label).Text = IIf(Val(ds.Tables(0).Rows(i)(5).ToString) > 100, Val(ds.Tables(0).Rows(i)(5).ToString) - (Val(ds.Tables(0).Rows(i)(5).ToString) \ 10000), ds.Tables(0).Rows(i)(5).ToString)
+                                CType(Me.TableLayoutPanel1.Controls(gbxName).Controls(lblOrderNoName), Label).Text = IIf(Val(ds.Tables(0).Rows(i)(5).ToString) > 100, Val(ds.Tables(0).Rows(i)(5).ToString) Mod 10000, ds.Tables(0).Rows(i)(5).ToString)
                                 CType(Me.TableLayoutPanel1.Controls(gbxName).Controls(lblOrderNoName), Label).Tag = ds.Tables(0).Rows(i)(0).ToString
 
                             Case "4"
@@ -207,7 +207,7 @@ Partial Public Class frm_OrderSecreen1X
                                 CType(Me.TableLayoutPanel1.Controls(gbxName).Controls(lblCustName), Label).BackColor = Color.Orange()
 
                                 Custname = ds.Tables(0).Rows(i)("Cust_Name").ToString & " "
-                                CType(Me.TableLayoutPanel1.Controls(gbxName).Controls(lblOrderNoName), Label).Text = IIf(Val(ds.Tables(0).Rows(i)(5).ToString) > 100, Val(ds.Tables(0).Rows(i)(5).ToString) - (Val(ds.Tables(0).Rows(i)(5).ToString) \ 10000), ds.Tables(0).Rows(i)(5).ToString)
+                                CType(Me.TableLayoutPanel1.Controls(gbxName).Controls(lblOrderNoName), Label).Text = IIf(Val(ds.Tables(0).Rows(i)(5).ToString) > 100, Val(ds.Tables(0).Rows(i)(5).ToString) Mod 10000, ds.Tables(0).Rows(i)(5).ToString)
                                 CType(Me.TableLayoutPanel1.Controls(gbxName).Controls(lblOrderNoName), Label).Tag = ds.Tables(0).Rows(i)(0).ToString
                             Case "5"
                                 CType(Me.TableLayoutPanel1.Controls(gbxName).Controls(PictureBox), PictureBox).BackgroundImage = My.Resources.TW()
@@ -216,7 +216,7 @@ Partial Public Class frm_OrderSecreen1X
                                 ' Uses the same image and colour as type 1 but prefixes the hold
                                 ' symbol and "*".
                                 Custname = stSettings.HoldSymbol + " * " & ds.Tables(0).Rows(i)("Cust_Name").ToString & " "
-                                CType(Me.TableLayoutPanel1.Controls(gbxName).Controls(lblOrderNoName), Label).Text = IIf(Val(ds.Tables(0).Rows(i)(5).ToString) > 100, Val(ds.Tables(0).Rows(i)(5).ToString) - (Val(ds.Tables(0).Rows(i)(5).ToString) \ 10000), ds.Tables(0).Rows(i)(5).ToString)
+                                CType(Me.TableLayoutPanel1.Controls(gbxName).Controls(lblOrderNoName), Label).Text = IIf(Val(ds.Tables(0).Rows(i)(5).ToString) > 100, Val(ds.Tables(0).Rows(i)(5).ToString) Mod 10000, ds.Tables(0).Rows(i)(5).ToString)
                                 CType(Me.TableLayoutPanel1.Controls(gbxName).Controls(lblOrderNoName), Label).Tag = ds.Tables(0).Rows(i)(0).ToString
                         End Select
 
