@@ -135,10 +135,10 @@ Partial Public Class frm_OrderSecreen4X
                                 CType(TableLayoutPanel1.Controls(gbxOrder).Controls(Custname), Label).BackColor = Color.LightBlue
 
                                 strPreLbl = ds.Tables(0).Rows(i).Item("Cust_Name").ToString & " "
-                                ' Values above 100 lose their own value integer-divided by 10000:
-                                ' 20005 becomes 20005 - 2 = 20003. Values of 100 or less, and text
+                                ' Values above 100 have their ten-thousands prefix removed: 20005
+                                ' Mod 10000 = 5. Values of 100 or less, and text
                                 ' that Val reads as 0, are shown unchanged.
-                                TableLayoutPanel1.Controls(gbxOrder).Controls(lblOrder).Text = IIf(Val(ds.Tables(0).Rows(i).Item(5).ToString) > 100, Val(ds.Tables(0).Rows(i).Item(5).ToString) - (Val(ds.Tables(0).Rows(i).Item(5).ToString) \ 10000), ds.Tables(0).Rows(i).Item(5).ToString)
+                                TableLayoutPanel1.Controls(gbxOrder).Controls(lblOrder).Text = IIf(Val(ds.Tables(0).Rows(i).Item(5).ToString) > 100, Val(ds.Tables(0).Rows(i).Item(5).ToString) Mod 10000, ds.Tables(0).Rows(i).Item(5).ToString)
                                 TableLayoutPanel1.Controls(gbxOrder).Controls(lblOrder).Tag = ds.Tables(0).Rows(i).Item(0).ToString
                             Case "3"                           'داخلي
                                 CType(TableLayoutPanel1.Controls(gbxOrder).Controls(pictureBox), PictureBox).BackgroundImage = My.Resources.TA
@@ -146,7 +146,7 @@ Partial Public Class frm_OrderSecreen4X
                                 CType(TableLayoutPanel1.Controls(gbxOrder).Controls(Custname), Label).BackColor = Color.LightPink
                                 If ds.Tables(0).Rows(i).Item(4).ToString = "0" Then
                                     strPreLbl = ds.Tables(0).Rows(i).Item("Cust_Name").ToString & " "
-                                    TableLayoutPanel1.Controls(gbxOrder).Controls(lblOrder).Text = IIf(Val(ds.Tables(0).Rows(i).Item(5).ToString) > 100, Val(ds.Tables(0).Rows(i).Item(5).ToString) - (Val(ds.Tables(0).Rows(i).Item(5).ToString) \ 10000), ds.Tables(0).Rows(i).Item(5).ToString)
+                                    TableLayoutPanel1.Controls(gbxOrder).Controls(lblOrder).Text = IIf(Val(ds.Tables(0).Rows(i).Item(5).ToString) > 100, Val(ds.Tables(0).Rows(i).Item(5).ToString) Mod 10000, ds.Tables(0).Rows(i).Item(5).ToString)
                                     TableLayoutPanel1.Controls(gbxOrder).Controls(lblOrder).Tag = ds.Tables(0).Rows(i).Item(0).ToString
                                 Else
                                     ' CDbl throws on a non-numeric StatusType. The catch below
@@ -190,7 +190,7 @@ Partial Public Class frm_OrderSecreen4X
                                 CType(TableLayoutPanel1.Controls(gbxOrder).Controls(Custname), Label).BackColor = Color.LimeGreen
 
                                 strPreLbl = ds.Tables(0).Rows(i).Item("Cust_Name").ToString & " "
-                                TableLayoutPanel1.Controls(gbxOrder).Controls(lblOrder).Text = IIf(Val(ds.Tables(0).Rows(i).Item(5).ToString) > 100, Val(ds.Tables(0).Rows(i).Item(5).ToString) - (Val(ds.Tables(0).Rows(i).Item(5).ToString) \ 10000), ds.Tables(0).Rows(i).Item(5).ToString)
+                                TableLayoutPanel1.Controls(gbxOrder).Controls(lblOrder).Text = IIf(Val(ds.Tables(0).Rows(i).Item(5).ToString) > 100, Val(ds.Tables(0).Rows(i).Item(5).ToString) Mod 10000, ds.Tables(0).Rows(i).Item(5).ToString)
                                 TableLayoutPanel1.Controls(gbxOrder).Controls(lblOrder).Tag = ds.Tables(0).Rows(i).Item(0).ToString
 
                             Case "4"                         'مفيش
@@ -198,7 +198,7 @@ Partial Public Class frm_OrderSecreen4X
                                 CType(TableLayoutPanel1.Controls(gbxOrder).Controls(lblOrder), Label).BackColor = Color.Orange
                                 CType(TableLayoutPanel1.Controls(gbxOrder).Controls(Custname), Label).BackColor = Color.Orange
                                 strPreLbl = ds.Tables(0).Rows(i).Item("Cust_Name").ToString & " "
-                                TableLayoutPanel1.Controls(gbxOrder).Controls(lblOrder).Text = IIf(Val(ds.Tables(0).Rows(i).Item(5).ToString) > 100, Val(ds.Tables(0).Rows(i).Item(5).ToString) - (Val(ds.Tables(0).Rows(i).Item(5).ToString) \ 10000), ds.Tables(0).Rows(i).Item(5).ToString)
+                                TableLayoutPanel1.Controls(gbxOrder).Controls(lblOrder).Text = IIf(Val(ds.Tables(0).Rows(i).Item(5).ToString) > 100, Val(ds.Tables(0).Rows(i).Item(5).ToString) Mod 10000, ds.Tables(0).Rows(i).Item(5).ToString)
                                 TableLayoutPanel1.Controls(gbxOrder).Controls(lblOrder).Tag = ds.Tables(0).Rows(i).Item(0).ToString
                             Case "5" 'ktchen
                                 CType(TableLayoutPanel1.Controls(gbxOrder).Controls(pictureBox), PictureBox).BackgroundImage = My.Resources.TW
@@ -206,7 +206,7 @@ Partial Public Class frm_OrderSecreen4X
                                 CType(TableLayoutPanel1.Controls(gbxOrder).Controls(Custname), Label).BackColor = Color.LightBlue
 
                                 strPreLbl = stSettings.HoldSymbol & " * " & ds.Tables(0).Rows(i).Item("Cust_Name").ToString & " "
-                                TableLayoutPanel1.Controls(gbxOrder).Controls(lblOrder).Text = IIf(Val(ds.Tables(0).Rows(i).Item(5).ToString) > 100, Val(ds.Tables(0).Rows(i).Item(5).ToString) - (Val(ds.Tables(0).Rows(i).Item(5).ToString) \ 10000), ds.Tables(0).Rows(i).Item(5).ToString)
+                                TableLayoutPanel1.Controls(gbxOrder).Controls(lblOrder).Text = IIf(Val(ds.Tables(0).Rows(i).Item(5).ToString) > 100, Val(ds.Tables(0).Rows(i).Item(5).ToString) Mod 10000, ds.Tables(0).Rows(i).Item(5).ToString)
                                 TableLayoutPanel1.Controls(gbxOrder).Controls(lblOrder).Tag = ds.Tables(0).Rows(i).Item(0).ToString
                             Case Else
                         End Select
