@@ -107,10 +107,10 @@ Partial Public Class frm_OrderSecreen6X
                                 CType(Me.TableLayoutPanel1.Controls(GroupBox).Controls(lblOrderNo), Label).BackColor = Color.LightBlue
                                 CType(Me.TableLayoutPanel1.Controls(GroupBox).Controls(LblCustName), Label).BackColor = Color.LightBlue
                                 CustName = ds.Tables(0).Rows(i).Item("Cust_Name").ToString & " "
-                                ' Values above 100 lose their ten-thousands part from the end. For
-                                ' example, 20037 \ 10000 = 2, so 20035 is shown. Values of 100 or
+                                ' Values above 100 have their ten-thousands prefix removed. For
+                                ' example, 20037 Mod 10000 = 37, so 37 is shown. Values of 100 or
                                 ' less are shown as stored.
-                                Me.TableLayoutPanel1.Controls(GroupBox).Controls(lblOrderNo).Text = IIf(Val(ds.Tables(0).Rows(i)(5).ToString) > 100, Val(ds.Tables(0).Rows(i)(5).ToString) - Val(ds.Tables(0).Rows(i)(5).ToString) \ 10000, ds.Tables(0).Rows(i)(5).ToString)
+                                Me.TableLayoutPanel1.Controls(GroupBox).Controls(lblOrderNo).Text = IIf(Val(ds.Tables(0).Rows(i)(5).ToString) > 100, Val(ds.Tables(0).Rows(i)(5).ToString) Mod 10000, ds.Tables(0).Rows(i)(5).ToString)
                                 Me.TableLayoutPanel1.Controls(GroupBox).Controls(lblOrderNo).Tag = ds.Tables(0).Rows(i)(0).ToString
                             Case "3"   'Take Away
                                 CType(Me.TableLayoutPanel1.Controls(GroupBox).Controls(PictureBox), PictureBox).BackgroundImage = My.Resources.TA
@@ -122,7 +122,7 @@ Partial Public Class frm_OrderSecreen6X
                                 ' 3. The order number label is left blank.
                                 If ds.Tables(0).Rows(i)(4).ToString = "0" Then
                                     CustName = ds.Tables(0).Rows(i).Item("Cust_Name").ToString & " "
-                                    Me.TableLayoutPanel1.Controls(GroupBox).Controls(lblOrderNo).Text = IIf(Val(ds.Tables(0).Rows(i)(5).ToString) > 100, Val(ds.Tables(0).Rows(i)(5).ToString) - Val(ds.Tables(0).Rows(i)(5).ToString) \ 10000, ds.Tables(0).Rows(i)(5).ToString)
+                                    Me.TableLayoutPanel1.Controls(GroupBox).Controls(lblOrderNo).Text = IIf(Val(ds.Tables(0).Rows(i)(5).ToString) > 100, Val(ds.Tables(0).Rows(i)(5).ToString) Mod 10000, ds.Tables(0).Rows(i)(5).ToString)
                                     Me.TableLayoutPanel1.Controls(GroupBox).Controls(lblOrderNo).Tag = ds.Tables(0).Rows(i)(0).ToString
                                 Else
                                     If ds.Tables(0).Rows(i).Item("StatusType").ToString = 2 Then
@@ -152,21 +152,21 @@ Partial Public Class frm_OrderSecreen6X
                                 CType(Me.TableLayoutPanel1.Controls(GroupBox).Controls(lblOrderNo), Label).BackColor = Color.LimeGreen
                                 CType(Me.TableLayoutPanel1.Controls(GroupBox).Controls(LblCustName), Label).BackColor = Color.LimeGreen
                                 CustName = ds.Tables(0).Rows(i).Item("Cust_Name").ToString & " "
-                                Me.TableLayoutPanel1.Controls(GroupBox).Controls(lblOrderNo).Text = IIf(Val(ds.Tables(0).Rows(i)(5).ToString) > 100, Val(ds.Tables(0).Rows(i)(5).ToString) - Val(ds.Tables(0).Rows(i)(5).ToString) \ 10000, ds.Tables(0).Rows(i)(5).ToString)
+                                Me.TableLayoutPanel1.Controls(GroupBox).Controls(lblOrderNo).Text = IIf(Val(ds.Tables(0).Rows(i)(5).ToString) > 100, Val(ds.Tables(0).Rows(i)(5).ToString) Mod 10000, ds.Tables(0).Rows(i)(5).ToString)
                                 Me.TableLayoutPanel1.Controls(GroupBox).Controls(lblOrderNo).Tag = ds.Tables(0).Rows(i)(0).ToString
                             Case "4"   'Time Attendance
                                 CType(Me.TableLayoutPanel1.Controls(GroupBox).Controls(PictureBox), PictureBox).BackgroundImage = My.Resources.Time_attendance
                                 CType(Me.TableLayoutPanel1.Controls(GroupBox).Controls(lblOrderNo), Label).BackColor = Color.Orange
                                 CType(Me.TableLayoutPanel1.Controls(GroupBox).Controls(LblCustName), Label).BackColor = Color.Orange
                                 CustName = ds.Tables(0).Rows(i).Item("Cust_Name").ToString & " "
-                                Me.TableLayoutPanel1.Controls(GroupBox).Controls(lblOrderNo).Text = IIf(Val(ds.Tables(0).Rows(i)(5).ToString) > 100, Val(ds.Tables(0).Rows(i)(5).ToString) - Val(ds.Tables(0).Rows(i)(5).ToString) \ 10000, ds.Tables(0).Rows(i)(5).ToString)
+                                Me.TableLayoutPanel1.Controls(GroupBox).Controls(lblOrderNo).Text = IIf(Val(ds.Tables(0).Rows(i)(5).ToString) > 100, Val(ds.Tables(0).Rows(i)(5).ToString) Mod 10000, ds.Tables(0).Rows(i)(5).ToString)
                                 Me.TableLayoutPanel1.Controls(GroupBox).Controls(lblOrderNo).Tag = ds.Tables(0).Rows(i)(0).ToString
                             Case "5"   'Take Away
                                 CType(Me.TableLayoutPanel1.Controls(GroupBox).Controls(PictureBox), PictureBox).BackgroundImage = My.Resources.TW
                                 CType(Me.TableLayoutPanel1.Controls(GroupBox).Controls(lblOrderNo), Label).BackColor = Color.LightBlue
                                 CType(Me.TableLayoutPanel1.Controls(GroupBox).Controls(LblCustName), Label).BackColor = Color.LightBlue
                                 CustName = stSettings.HoldSymbol & " * " & ds.Tables(0).Rows(i).Item("Cust_Name").ToString & " "
-                                Me.TableLayoutPanel1.Controls(GroupBox).Controls(lblOrderNo).Text = IIf(Val(ds.Tables(0).Rows(i)(5).ToString) > 100, Val(ds.Tables(0).Rows(i)(5).ToString) - Val(ds.Tables(0).Rows(i)(5).ToString) \ 10000, ds.Tables(0).Rows(i)(5).ToString)
+                                Me.TableLayoutPanel1.Controls(GroupBox).Controls(lblOrderNo).Text = IIf(Val(ds.Tables(0).Rows(i)(5).ToString) > 100, Val(ds.Tables(0).Rows(i)(5).ToString) Mod 10000, ds.Tables(0).Rows(i)(5).ToString)
                                 Me.TableLayoutPanel1.Controls(GroupBox).Controls(lblOrderNo).Tag = ds.Tables(0).Rows(i)(0).ToString
                         End Select
 
