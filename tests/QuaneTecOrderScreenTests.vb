@@ -55,6 +55,29 @@ Public Class QuaneTecOrderScreenTests
                       End Sub)
     End Sub
 
+    ' The back key with no open order recalls the order served last on screen 1; the other
+    ' screens' records of that invoice stay.
+    <Fact>
+    Public Sub BackKeyRecallKeepsOtherScreensRecords()
+        db.Scalar("UPDATE TempSlaveTable SET ReturnToOrderScreen1 = 0")
+        db.Scalar("DELETE ScreensTransactions WHERE ScreenNo = 1")
+        db.Scalar("INSERT INTO MasterInvoice (Invoice_No, Sell_Date, Sell_Time, Cashier_No, point_No, Branch_No, Customer_No, Order_Type_No, Paid_Value, payment_type_No, CompID, ReturnToOrderScreen1) VALUES (9076, CONVERT(Date, SYSDATETIME()), SYSDATETIME(), 1, 1, 1, 0, 1, 4, 1, 1, 0)")
+        db.Scalar("INSERT INTO ScreensTransactions (ScreenNo, TransactionType, TransactionDate, Invoice_No, IsTable, TableNo) VALUES (4, 1, SYSDATETIME(), 9076, 0, 0)")
+        db.Scalar("INSERT INTO ScreensTransactions (ScreenNo, TransactionType, TransactionDate, Invoice_No, IsTable, TableNo) VALUES (1, 1, SYSDATETIME(), 9076, 0, 0)")
+        Dim back As Keys
+        [Enum].TryParse(CStr(db.Scalar("SELECT MovePrev FROM Screens WHERE ScreenNo = 1")), back)
+        modGame.StartTime = "00:00"
+        modGame.EndTime = "23:59"
+        Screens.OnSta(Sub()
+                          Using screen As New frm_OrderSecreen1X
+                              screen.Show()
+                              screen.frmOrderSecreen_KeyDown(screen, New KeyEventArgs(back))
+                          End Using
+                      End Sub)
+        Assert.True(CBool(db.Scalar("SELECT ReturnToOrderScreen1 FROM MasterInvoice WHERE Invoice_No = 9076")))
+        Assert.Equal(1, CInt(db.Scalar("SELECT COUNT(*) FROM ScreensTransactions WHERE ScreenNo = 4 AND Invoice_No = 9076")))
+    End Sub
+
     ' Screen 1, switched on in the order-screen settings (Save, confirmed), is opened by the sales
     ' screen's Screen orders button and shows the open invoice routed to it.
     <Fact>
