@@ -31,9 +31,9 @@ Partial Public Class frm_salesreportmaker
             If IsNothing(dtMasterReturnProduct.CurrentRow) Then
                 FilldataSlaveReturnProducts(dtMasterReturnProd.Rows(0)("Master_No"), dtMasterReturnProd.Rows(0)("point_No"))
             Else
-                ' The grid row index is used as the DataTable row index. This holds only while the
-                ' grid shows the table in its own row order.
-                FilldataSlaveReturnProducts(dtMasterReturnProd.Rows(dtMasterReturnProduct.CurrentRow.Index)("Master_No"), dtMasterReturnProd.Rows(dtMasterReturnProduct.CurrentRow.Index)("point_No"))
+                ' The values are read from the row bound to the current grid row, so the grid's
+                ' sort order does not matter.
+                FilldataSlaveReturnProducts(CurrentReturnRow.Item("Master_No"), CurrentReturnRow.Item("point_No"))
             End If
         Else
             ' With no matching returns, 0, 0 is still passed so the detail grid is reloaded for
@@ -42,11 +42,13 @@ Partial Public Class frm_salesreportmaker
         End If
 
         If dtMasterReturnProd.Rows.Count > 0 Then
+            Dim RetTotal As Double = Val(lblRetTotal.Text)
             For i As Integer = 0 To dtMasterReturnProd.Rows.Count - 1
-                ' The label is also the accumulator: each pass reads it back with Val, adds the
-                ' row's TotalRetInv and reformats it. For example, 12.50 plus a row of 7.25 gives
+                ' The running total is kept as a number: each pass adds the row's TotalRetInv
+                ' and reformats the label. For example, 12.50 plus a row of 7.25 gives
                 ' 19.75.
-                lblRetTotal.Text = (Val(lblRetTotal.Text) + Val(dtMasterReturnProd.Rows(i)("TotalRetInv").ToString)).ToString(FormatDecimals)
+                RetTotal += IIf(IsDBNull(dtMasterReturnProd.Rows(i)("TotalRetInv")), 0, dtMasterReturnProd.Rows(i)("TotalRetInv"))
+                lblRetTotal.Text = RetTotal.ToString(FormatDecimals)
 
             Next
             lblTotalReturnProducts.Text = dtMasterReturnProd.Rows.Count
@@ -89,6 +91,10 @@ Partial Public Class frm_salesreportmaker
 
     End Sub
 
+
+    Private Function CurrentReturnRow() As DataRowView
+        Return DirectCast(dtMasterReturnProduct.CurrentRow.DataBoundItem, DataRowView)
+    End Function
 
     Private Sub CheckEndDate()
         If dtpEndStaffMeals.Value < dtpStartStaffMeals.Value Then
@@ -174,11 +180,11 @@ Partial Public Class frm_salesreportmaker
     ''' </summary>
     Private Sub dtMasterReturnProduct_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dtMasterReturnProduct.CellClick
         If e.RowIndex <> -1 Then
-            CurrentReturnInv = IIf(IsDBNull(dtMasterReturnProd.Rows(dtMasterReturnProduct.CurrentRow.Index)("InvoiceNo")) Or Val(dtMasterReturnProd.Rows(dtMasterReturnProduct.CurrentRow.Index)("InvoiceNo")) = 0,
-                            -1, dtMasterReturnProd.Rows(dtMasterReturnProduct.CurrentRow.Index)("InvoiceNo"))
-            CurrentReturnMaster = dtMasterReturnProd.Rows(dtMasterReturnProduct.CurrentRow.Index)("Master_No")
+            CurrentReturnInv = IIf(IsDBNull(CurrentReturnRow.Item("InvoiceNo")) OrElse Val(CurrentReturnRow.Item("InvoiceNo")) = 0,
+                            -1, CurrentReturnRow.Item("InvoiceNo"))
+            CurrentReturnMaster = CurrentReturnRow.Item("Master_No")
 
-            FilldataSlaveReturnProducts(dtMasterReturnProd.Rows(dtMasterReturnProduct.CurrentRow.Index)("Master_No"), dtMasterReturnProd.Rows(dtMasterReturnProduct.CurrentRow.Index)("point_No"))
+            FilldataSlaveReturnProducts(CurrentReturnRow.Item("Master_No"), CurrentReturnRow.Item("point_No"))
         End If
     End Sub
 
@@ -269,7 +275,7 @@ Partial Public Class frm_salesreportmaker
     ''' </summary>
     Private Sub dtMasterReturnProduct_KeyUp(sender As Object, e As KeyEventArgs) Handles dtMasterReturnProduct.KeyUp
         If dtMasterReturnProduct.Rows.Count > 0 Then
-            dtSlaveReturnProd = SalesReportMaker.dtAllSlaveReturnProducts(dtMasterReturnProd.Rows(dtMasterReturnProduct.CurrentRow.Index)("Master_No"), dtMasterReturnProd.Rows(dtMasterReturnProduct.CurrentRow.Index)("point_No"), CompanyIncludeTax, SalePriceType)
+            dtSlaveReturnProd = SalesReportMaker.dtAllSlaveReturnProducts(CurrentReturnRow.Item("Master_No"), CurrentReturnRow.Item("point_No"), CompanyIncludeTax, SalePriceType)
             dtSlaveReturnProduct.DataSource = dtSlaveReturnProd
 
         End If
@@ -407,9 +413,9 @@ Partial Public Class frm_salesreportmaker
                     ' were.
                     Dim dtAll2 As DataTable = UserInOut.GetUserIn(cmdCashier.SelectedValue, dtpStartDate.Value, dtAll.Rows(0)("EndShift").ToString).Tables(0)
                     If dtAll2.Rows.Count > 0 Then
-                        ' The time is cut from characters 11 to 15 of ActionTime's text. This
-                        ' assumes a 10-character date, a space, then HH:mm:ss, so "…… 07:30:00"
-                        ' gives "07:30".
+                        ' The time is cut from characters 11 to 15 of ActionTime's text, which the
+                        ' query gives in style 120 (yyyy-mm-dd hh:mi:ss) whatever the machine's
+                        ' locale, so "2026-12-17 07:30:00" gives "07:30".
                         mtbStartTime.Text = dtAll2.Rows(0)("ActionTime").ToString.Substring(11, 5)
                     Else
                         mtbStartTime.Text = StartTime
