@@ -456,9 +456,10 @@ Partial Public Class frm_Products
         DisableControls()
         ClearComponetns()
         Call Load_TreeProducts()
-        ' SelectedIndex 0 requires the sub-category combo to hold at least one item; otherwise it
-        ' throws. Cancel does the same reset without this selection.
-        Me.cmbSubCatName.SelectedIndex = 0
+        ' The first sub-category is selected when the main category has any; an empty list (a
+        ' main category without sub-categories) is left empty. Cancel does the same reset without
+        ' this selection.
+        If Me.cmbSubCatName.Items.Count > 0 Then Me.cmbSubCatName.SelectedIndex = 0
     End Sub
 
     Private Sub btnCancel_Click(sender As Object, e As EventArgs)

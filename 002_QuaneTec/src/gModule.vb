@@ -129,9 +129,10 @@ Module gModule
             ' Catch block, which clears the binding.
             Dim i As Integer = dt.Rows.Count
 
-            ' On an empty result the previous DataSource stays bound; only the selection is
+            ' On an empty result the previous DataSource is unbound and the selection is
             ' cleared.
             If dt Is Nothing OrElse dt.Rows.Count = 0 Then
+                cmb.DataSource = Nothing
                 cmb.SelectedIndex = -1
 
                 Exit Sub
