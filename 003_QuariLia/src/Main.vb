@@ -89,10 +89,12 @@ Public Class Main
             IntegrationDAL.LogRequests(connectionStr, logObj)
             ' Shared across calls, this holds the id read after the most recent log write.
             MaxID = IntegrationDAL.GetLastID(connectionStr)
+            ErrorMsg = ""
             Return strRes
 
 
         Catch ex As Exception
+            If TypeOf ex Is WebException AndAlso CType(ex, WebException).Response IsNot Nothing Then CType(ex, WebException).Response.Close()
             logObj.IntegrationTitle = integrationInfo.Title
             logObj.Request = loggedBody
             logObj.Response = strRes
@@ -102,7 +104,7 @@ Public Class Main
             IntegrationDAL.LogRequests(connectionStr, logObj)
             MaxID = IntegrationDAL.GetLastID(connectionStr)
 
-            ' ErrorMsg is only assigned here. The returned strRes is empty unless the failure came
+            ' ErrorMsg is set here and cleared on success. The returned strRes is empty unless the failure came
             ' after the response was read.
             ErrorMsg = ex.Message
             Return strRes
