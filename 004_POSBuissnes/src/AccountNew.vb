@@ -79,7 +79,7 @@ Public Class AccountNew
     End Function
     Public Shared Function SupplierAcc(SupplierID) As String
         Dim Supplier As String
-        Supplier = CStr(SupplierID.ToString().Chars("0.0"))
+        Supplier = CStr(SupplierID.ToString())
         Supplier = Supplier
         Return Supplier
     End Function
