@@ -60,11 +60,11 @@ Public Class ApiCustomer
             'Parsing ListOfItems
 
             For Each objectParsed As JProperty In FinalJsonArray(0)
-                ' The match is against the property's full text, so a property is skipped if its
-                ' name or its value contains one of these words.
-                If objectParsed.ToString().Contains("iTotalDisplayRecords") Then Continue For
-                If objectParsed.ToString().Contains("iTotalRecords") Then Continue For
-                If objectParsed.ToString().Contains("draw") Then Continue For
+                ' The match is against the property's name only, so a property is skipped if its
+                ' name is one of these words.
+                If objectParsed.Name = "iTotalDisplayRecords" Then Continue For
+                If objectParsed.Name = "iTotalRecords" Then Continue For
+                If objectParsed.Name = "draw" Then Continue For
 
                 ' Any remaining property must hold an array. Otherwise JArray.Parse throws, the
                 ' Catch below handles it, and the function returns Nothing.
