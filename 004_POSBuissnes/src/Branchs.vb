@@ -79,7 +79,7 @@ Public Class Branchs
         Return BranchsData.GetBranchsInformationsToTransferPoint(CompID)
     End Function
     Public Shared Function GetAll_BranchsInformationsBranches(ByVal CompID As Integer, Optional ByVal AllBranch As Boolean = False) As DataTable
-        Return BranchsData.GetAll_BranchsInformationsBranches(CompID, False)
+        Return BranchsData.GetAll_BranchsInformationsBranches(CompID, AllBranch)
     End Function
     Public Shared Function GetBranchsInformations_ByID(ByVal BranchNo As Integer, ByVal CompID As Integer) As DataTable
         Return BranchsData.SelectBranchsInformations_ByID(BranchNo, CompID)
