@@ -23,10 +23,11 @@ Public Module CSModule
         Get
             Dim line As String
             Try
-                Dim sr As StreamReader = New StreamReader(Directory.GetCurrentDirectory & "\" & CS & ".txt")
-                line = Decrypt(sr.ReadLine())
-                sr.Close()
-                Return line
+                Using sr As StreamReader = New StreamReader(Directory.GetCurrentDirectory & "\" & CS & ".txt")
+                    line = Decrypt(sr.ReadLine())
+                    sr.Close()
+                    Return line
+                End Using
             Catch Err As Exception
                 Return ""
 
