@@ -78,7 +78,7 @@ Public Class ClsCustomerAPI
         Dim _Config As Byte() = Encoding.UTF8.GetBytes(SerializedData)
         Dim uri As String = "https://api.sumup.com/token"
         Dim ResultRequest As String = SendRequest(New Uri(uri), _Config, "application/json", "POST")
-        If ResultRequest = 200 Then
+        If ResultRequest IsNot Nothing Then
             Generate_token = True
         Else
             Generate_token = False
