@@ -379,7 +379,7 @@ Public Class Customer
                                              needStamp,
                                              taxType,
                                              Pricetype,
-                                             ClientID, RegisterDate, PointsCard, StartDate, EndDate, CustPhone2, CityID, RegionID, BranchID, ExpirationCard, CVV2, country, ZIP_ID, BranchIDCallCenter, Comp_ID, "")
+                                             ClientID, RegisterDate, PointsCard, StartDate, EndDate, CustPhone2, CityID, RegionID, BranchID, ExpirationCard, CVV2, country, ZIP_ID, BranchIDCallCenter, Comp_ID, PWD)
     End Function
     ''' <summary>
     ''' No return type is declared, so the data-layer result comes back as Object. Only address,
