@@ -133,7 +133,7 @@ Public Class IncomingVouchers_Master
     ''' <remarks></remarks>
     Public Shared Function IncomingVouchers_Master_Search(ByVal IncomVouch_M_ID As Integer)
         ' The search is keyed on the ID only.
-        POSDataAccess.IncomingVouchers_Master.IncomingVouchers_Master_Search(IncomVouch_M_ID)
+        Return POSDataAccess.IncomingVouchers_Master.IncomingVouchers_Master_Search(IncomVouch_M_ID)
 
     End Function
 
