@@ -684,7 +684,7 @@ Public Class Invoice
     End Function
     Public Function CalcPoints(Optional ByVal PointsCard As Object = "", Optional ByVal Invoice_No As Object = 0) As Integer
         Dim oInvoiceDataAcces As New InvoiceDataAcces
-        InvoiceDataAcces.CalcPoints(PointsCard, Invoice_No)
+        Return InvoiceDataAcces.CalcPoints(PointsCard, Invoice_No)
     End Function
 
     ''' <summary>
@@ -750,12 +750,10 @@ Public Class Invoice
                     TPrice = TPrice + (Val(dtInformation.Rows(i)("OfferPrice")) * OfferQ1)
                 End If
                 Try
-                    ' TaxV is left out whenever OfferQty is positive, even when the quantity is
-                    ' below one bundle. Example: Quantity 2 with OfferQty 3 adds SalePrice times 2
-                    ' plus services minus discount, with no tax. In that same case Update_SalveInv
-                    ' adds TaxV.
-                    If Val(dtInformation.Rows(i)("OfferQty").ToString()) > 0 Then
-                        TPrice = TPrice + (Val(dtInformation.Rows(i)("SalePrice")) * Qty0 + Val(dtInformation.Rows(i)("ServicesV")) - Val(dtInformation.Rows(i)("DiscountV")))
+                    ' With at least one full offer bundle, tax on the leftover units is worked out
+                    ' from the Tax column, as in Update_SalveInv. Below one bundle TaxV is added.
+                    If Val(dtInformation.Rows(i)("OfferQty").ToString()) > 0 And OfferQ1 > 0 Then
+                        TPrice = TPrice + (Val(dtInformation.Rows(i)("SalePrice")) * Qty0 + Val(dtInformation.Rows(i)("ServicesV")) - Val(dtInformation.Rows(i)("DiscountV")) + (Qty0 * Val(dtInformation.Rows(i)("SalePrice"))) * dtInformation.Rows(i)("Tax"))
                     Else
                         TPrice = TPrice + (Val(dtInformation.Rows(i)("SalePrice")) * Qty0 + Val(dtInformation.Rows(i)("TaxV")) + Val(dtInformation.Rows(i)("ServicesV")) - Val(dtInformation.Rows(i)("DiscountV")))
                     End If
@@ -772,7 +770,7 @@ Public Class Invoice
         Me.iPaid_Value = TPrice
 
         If Me.iPaid_Value <> oldPaid_Value Then
-            Me.iPayment_Value = Me.iPayment_Value + oldPaid_Value - oldPaid_Value - DeliveryValue
+            Me.iPayment_Value = Me.iPayment_Value + oldPaid_Value - TPrice - DeliveryValue
         Else
             Me.iPayment_Value = Me.iPayment_Value + oldPaid_Value - TPrice - DeliveryValue
         End If
@@ -1074,10 +1072,11 @@ Public Class Invoice
                     ' stays True.
                     If BranchID <> dCustoemrInfo.Tables(0).Rows(0)("BranchIDCallCenter") Then
                         Try
-                            ' An exception here is swallowed and leaves CustomerResult at 0, which
-                            ' is handled the same as success, so the order copy still runs.
+                            ' An exception here sets CustomerResult to -1, so the order copy is
+                            ' skipped and the method returns False.
                             CustomerResult = oCusomter.AddNewCustomer_LinkedServer()
                         Catch ex As Exception
+                            CustomerResult = -1
                         End Try
                         ' Any nonzero result from adding the customer stops the order copy and
                         ' returns False.
@@ -1113,7 +1112,7 @@ Public Class Invoice
     End Function
     Public Function DeleteOrderLinkedServer_SlaveDTable(ByVal iTable_No As Integer, ByVal CompID As Integer, ByVal BranchID As Integer) As Boolean
         Dim oInvoice As New InvoiceDataAcces
-        oInvoice.DeleteOrderLinkedServer_SlaveDTable(iTable_No, CompID, BranchID)
+        Return oInvoice.DeleteOrderLinkedServer_SlaveDTable(iTable_No, CompID, BranchID)
     End Function
     Public Shared Function CheckOrders() As DataTable
         Dim oInvoice As New InvoiceDataAcces
@@ -1251,8 +1250,7 @@ Public Class Invoice
         Dim Qty As Integer = 0
         Dim ChanhQtyWhenUpdate_ As Boolean = ChanhQtyWhenUpdate
         For i = 0 To dtInformation.Rows.Count - 1
-            ' The total is built the same way as in AddNew_SalveInvTemp, except for how tax on
-            ' leftover units is found when offers apply.
+            ' The total is built the same way as in AddNew_SalveInvTemp.
             If dtInformation.Rows(i)("IsReplP1P2") = False Then
                 Dim OfferQ1 As Double = 0
                 Dim Qty0 As Double = 0
@@ -1294,7 +1292,7 @@ Public Class Invoice
         oldPaid_Value = Me.iPaid_Value
         Me.iPaid_Value = TPrice
         If Me.iPaid_Value <> oldPaid_Value Then
-            Me.iPayment_Value = Me.iPayment_Value + oldPaid_Value - oldPaid_Value - DeliveryValue
+            Me.iPayment_Value = Me.iPayment_Value + oldPaid_Value - TPrice - DeliveryValue
         Else
             Me.iPayment_Value = Me.iPayment_Value + oldPaid_Value - TPrice - DeliveryValue
         End If
