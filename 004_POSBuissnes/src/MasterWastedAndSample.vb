@@ -345,7 +345,7 @@ Public Class MasterWastedAndSample
     Private _iDiscount_Per As Double
 
     Private _iTax_Per As Double
-    Private _iserial As Boolean
+    Private _iserial As Double
     ''' <summary>
     ''' Sets nothing, so every field starts at its type default: 0, False, Nothing or Date.MinValue.
     ''' </summary>
