@@ -148,10 +148,10 @@ Public Class MaterialBalanceSettings
     End Function
 
     Public Shared Function MaterialBalanceSettings_Search(SettingNo As Integer)
-        POSDataAccess.MaterialBalanceSettings.MaterialBalanceSettings_Search(SettingNo)
+        Return POSDataAccess.MaterialBalanceSettings.MaterialBalanceSettings_Search(SettingNo)
     End Function
 
     Public Shared Function MaterialBalanceSettings_Delete(SettingNo As Integer)
-        POSDataAccess.IncomingVouchers_Master.IncomingVouchers_Master_Delete(SettingNo)
+        POSDataAccess.MaterialBalanceSettings.MaterialBalanceSettings_Delete(SettingNo)
     End Function
 End Class
