@@ -159,7 +159,7 @@ Partial Public Class PrintCrystalReport
           rptst.DataDefinition.FormulaFields.Item("lblCustomerName").Text = "'" & ChangeReports("lblCustomerName") & "'"
           rptst.DataDefinition.FormulaFields.Item("lblDescr").Text = "'" & ChangeReports("lblDescr") & "'"
           rptst.DataDefinition.FormulaFields.Item("lblQty").Text = "'" & ChangeReports("lblQty") & "'"
-          rptst.DataDefinition.FormulaFields.Item("lblTotal").Text = "'" & ChangeReports("lblPrice") & "'"
+          rptst.DataDefinition.FormulaFields.Item("lblTotal").Text = "'" & ChangeReports("lblTotal") & "'"
           rptst.DataDefinition.FormulaFields.Item("lblNumberofitems").Text = "'" & ChangeReports("lblNumberofitems") & "'"
           rptst.DataDefinition.FormulaFields.Item("lblPaid").Text = "'" & ChangeReports("lblPaid") & "'"
           rptst.DataDefinition.FormulaFields.Item("lblCh").Text = "'" & ChangeReports("lblCh") & "'"
@@ -179,7 +179,7 @@ Partial Public Class PrintCrystalReport
           rptst.DataDefinition.FormulaFields.Item("lblDescr").Text = "'" & ChangeReports("lblDescr") & "'"
           rptst.DataDefinition.FormulaFields.Item("lblQty").Text = "'" & ChangeReports("lblQty") & "'"
           rptst.DataDefinition.FormulaFields.Item("lblPrice").Text = "'" & ChangeReports("lblPrice") & "'"
-          rptst.DataDefinition.FormulaFields.Item("lblTotal").Text = "'" & ChangeReports("lblPrice") & "'"
+          rptst.DataDefinition.FormulaFields.Item("lblTotal").Text = "'" & ChangeReports("lblTotal") & "'"
           rptst.DataDefinition.FormulaFields.Item("lblNumberofitems").Text = "'" & ChangeReports("lblNumberofitems") & "'"
           rptst.DataDefinition.FormulaFields.Item("lblPaid").Text = "'" & ChangeReports("lblPaid") & "'"
           rptst.DataDefinition.FormulaFields.Item("lblAddress").Text = "'" & ChangeReports("lblAddress") & "'"
@@ -312,8 +312,22 @@ Partial Public Class PrintCrystalReport
         rptst.Refresh()
       rptst.Close()
       rptst.Dispose()
+      DisposeIfUnused(DIV, rptst)
+      DisposeIfUnused(DIVNU, rptst)
+      DisposeIfUnused(DIVNUA4, rptst)
+      DisposeIfUnused(DIVA4, rptst)
+      DisposeIfUnused(DIVA4Arabic, rptst)
+      DisposeIfUnused(DIVAr, rptst)
+      DisposeIfUnused(DIVArNU, rptst)
+      DisposeIfUnused(DIVNU_ARA4, rptst)
       GC.Collect()
       dtTax.Dispose()
+    End Sub
+
+    Private Shared Sub DisposeIfUnused(report As Object, used As ReportDocument)
+      If report IsNot used Then
+        CType(report, ReportDocument).Dispose()
+      End If
     End Sub
 
   End Class
