@@ -72,6 +72,7 @@ Partial Public Class PrintCrystalReport
                 ' written in this pass gets the same order number.
                 Dim intMaxOrderForHold As Integer = Invoice.GetMaxOrderNo(HoldNumber)
                 For i As Integer = 0 To dtDeletedHold.Rows.Count - 1
+                    bFound = False
                     For j As Integer = 0 To dtInformation.Rows.Count - 1
 
                         ' A current line is written for a removed row when its ItemName equals the
@@ -160,10 +161,12 @@ Partial Public Class PrintCrystalReport
             ' closed only once, at the end. The same HoldCrystalReports and
             ' HoldCrystalReportsArabic instances get a new data source for each ticket.
             Dim rptHold As New ReportDocument
+            Dim rptHoldEmpty As ReportDocument = rptHold
 
             Dim HoldCrystalReports As New HoldCrystalReports
             Dim HoldCrystalReportsWithOutCustomerId As New HoldCrystalReportsWithCustomerName
             Dim HoldCrystalReportsArabic As New HoldCrystalReportsArabic
+            Try
             ' Only printing depends on PrintHold. The temporary table writes above run whatever
             ' its value.
             If PrintHold = 1 Then
@@ -210,7 +213,7 @@ Partial Public Class PrintCrystalReport
 
                         If PrintHoldLanguage = 1 Then
 
-                            rptHold.SetParameterValue("StatusOfHold", "'" & ChangeReports("ParamStatusOfHold") & "'")
+                            rptHold.SetParameterValue("StatusOfHold", ChangeReports("ParamStatusOfHold"))
                             rptHold.SetParameterValue("Cancel", " ")
                         Else
                             rptHold.SetParameterValue("StatusOfHold", " جديد ")
@@ -277,7 +280,7 @@ Partial Public Class PrintCrystalReport
 
 
                             If dtHoldItemsFilter.Rows.Count > 0 Then
-                                Dim rptHoldFilter As New ReportDocument
+                                Dim rptHoldFilter As ReportDocument
 
                                 Dim HoldCrystalReportsFilter As New HoldCrystalReports
                                 Dim HoldCrystalReportsFilterWithOutCustomerId As New HoldCrystalReportsWithCustomerName
@@ -314,7 +317,7 @@ Partial Public Class PrintCrystalReport
                                 End If
 
                                 If PrintHoldLanguage = 1 Then
-                                    rptHoldFilter.SetParameterValue("StatusOfHold", "'" & ChangeReports("ParamStatusOfHold") & "'")
+                                    rptHoldFilter.SetParameterValue("StatusOfHold", ChangeReports("ParamStatusOfHold"))
                                     rptHoldFilter.SetParameterValue("Cancel", " ")
                                 Else
                                     rptHoldFilter.SetParameterValue("StatusOfHold", " جديد ")
@@ -340,6 +343,7 @@ Partial Public Class PrintCrystalReport
                                 Try
                                     rptHoldFilter.PrintOptions.PrinterName = dtPrinters.Rows(i).Item("PrinterNameTex")
                                 Catch ex As Exception
+                                    Dim Found As Boolean = False
                                     Try
                                         Dim printerName As String = dtPrinters.Rows(i).Item("PrinterNameTex")
                                         Dim searchPrinters As New ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & Replace(Replace(printerName, "\", "\\"), "'", "\'") & "%'")
@@ -348,20 +352,23 @@ Partial Public Class PrintCrystalReport
 
                                         For Each printer As ManagementObject In printerCollection
                                             rptHoldFilter.PrintOptions.PrinterName = printer("name")
+                                            Found = True
                                         Next
                                     Catch
 
                                     End Try
-                                    Try
-                                        Dim searchPrinters As New ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & Replace(Replace(PrintInvoicePrinterNameWithOutTDS, "\", "\\"), "'", "\'") & "%'")
+                                    If Not Found Then
+                                        Try
+                                            Dim searchPrinters As New ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & Replace(Replace(PrintInvoicePrinterNameWithOutTDS, "\", "\\"), "'", "\'") & "%'")
 
-                                        Dim printerCollection As ManagementObjectCollection = searchPrinters.Get()
+                                            Dim printerCollection As ManagementObjectCollection = searchPrinters.Get()
 
-                                        For Each printer As ManagementObject In printerCollection
-                                            rptHold.PrintOptions.PrinterName = printer("name")
-                                        Next
-                                    Catch
-                                    End Try
+                                            For Each printer As ManagementObject In printerCollection
+                                                rptHoldFilter.PrintOptions.PrinterName = printer("name")
+                                            Next
+                                        Catch
+                                        End Try
+                                    End If
                                 End Try
 
 
@@ -370,6 +377,9 @@ Partial Public Class PrintCrystalReport
                                 ' collection. The data table returned for that printer is disposed
                                 ' as well.
                                 rptHoldFilter.PrintToPrinter(1, True, 1, 5)
+                                CloseReport(HoldCrystalReportsFilter)
+                                CloseReport(HoldCrystalReportsFilterWithOutCustomerId)
+                                CloseReport(HoldCrystalReportsFilterArabic)
                                 rptHoldFilter.Close()
                                 rptHoldFilter.Dispose()
                                 System.GC.Collect()
@@ -414,9 +424,9 @@ Partial Public Class PrintCrystalReport
                         End If
 
                         If PrintHoldLanguage = 1 Then
-                            rptHold.SetParameterValue("StatusOfHold", "'" & ChangeReports("ParamStatusOfHoldDel") & "'")
+                            rptHold.SetParameterValue("StatusOfHold", ChangeReports("ParamStatusOfHoldDel"))
 
-                            rptHold.SetParameterValue("Cancel", "'" & ChangeReports("ParamCancel") & "'")
+                            rptHold.SetParameterValue("Cancel", ChangeReports("ParamCancel"))
                         Else
                             ' The Arabic layout gets fixed Arabic captions written in the code
                             ' rather than ChangeReports lookups. Text changes for Arabic therefore
@@ -467,7 +477,7 @@ Partial Public Class PrintCrystalReport
 
 
                             If dtHoldItemsFilter.Rows.Count > 0 Then
-                                Dim rptHoldFilter As New ReportDocument
+                                Dim rptHoldFilter As ReportDocument
 
                                 Dim HoldCrystalReportsFilter As New HoldCrystalReports
                                 Dim HoldCrystalReportsFilterArabic As New HoldCrystalReportsArabic
@@ -500,9 +510,9 @@ Partial Public Class PrintCrystalReport
 
 
                                 If PrintHoldLanguage = 1 Then
-                                    rptHoldFilter.SetParameterValue("StatusOfHold", "'" & ChangeReports("ParamStatusOfHoldDel") & "'")
+                                    rptHoldFilter.SetParameterValue("StatusOfHold", ChangeReports("ParamStatusOfHoldDel"))
 
-                                    rptHoldFilter.SetParameterValue("Cancel", "'" & ChangeReports("ParamCancel") & "'")
+                                    rptHoldFilter.SetParameterValue("Cancel", ChangeReports("ParamCancel"))
                                 Else
                                     rptHoldFilter.SetParameterValue("StatusOfHold", "*****__ حذف من الطلب__***** ")
                                     rptHoldFilter.SetParameterValue("Cancel", "  الغاء الطلب  ")
@@ -541,6 +551,9 @@ Partial Public Class PrintCrystalReport
                                 End Try
 
                                 rptHoldFilter.PrintToPrinter(1, True, 1, 5)
+                                CloseReport(HoldCrystalReportsFilter)
+                                CloseReport(HoldCrystalReportsFilterArabic)
+                                CloseReport(HoldCrystalReportsFilterWithOutCustomerId)
                                 rptHoldFilter.Close()
                                 rptHoldFilter.Dispose()
                                 System.GC.Collect()
@@ -588,7 +601,7 @@ Partial Public Class PrintCrystalReport
                         rptHold.SetParameterValue("HoldNumber", POSDataAccess.Hold_Table_DataAcces.GetHoldName(HoldNumber))
                         If PrintHoldLanguage = 1 Then
 
-                            rptHold.SetParameterValue("StatusOfHold", "'" & ChangeReports("ParamStatusOfHoldAdd") & "'")
+                            rptHold.SetParameterValue("StatusOfHold", ChangeReports("ParamStatusOfHoldAdd"))
                             rptHold.SetParameterValue("Cancel", " ")
                         Else
                             rptHold.SetParameterValue("StatusOfHold", "&&& اضافة الى الطلب &&&")
@@ -633,7 +646,7 @@ Partial Public Class PrintCrystalReport
 
 
                             If dtHoldItemsFilter.Rows.Count > 0 Then
-                                Dim rptHoldFilter As New ReportDocument
+                                Dim rptHoldFilter As ReportDocument
 
                                 Dim HoldCrystalReportsFilter As New HoldCrystalReports
                                 Dim HoldCrystalReportsFilterWithOutCustomerId As New HoldCrystalReportsWithCustomerName
@@ -665,7 +678,7 @@ Partial Public Class PrintCrystalReport
                                 End If
 
                                 If PrintHoldLanguage = 1 Then
-                                    rptHoldFilter.SetParameterValue("StatusOfHold", "'" & ChangeReports("ParamStatusOfHoldAdd") & "'")
+                                    rptHoldFilter.SetParameterValue("StatusOfHold", ChangeReports("ParamStatusOfHoldAdd"))
                                     rptHoldFilter.SetParameterValue("Cancel", " ")
                                 Else
                                     rptHoldFilter.SetParameterValue("StatusOfHold", "&&& اضافة الى الطلب &&&")
@@ -683,7 +696,7 @@ Partial Public Class PrintCrystalReport
                                         Dim searchPrinters As New ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & Replace(Replace(PrintHoldPrinterName, "\", "\\"), "'", "\'") & "%'")
                                         Dim printerCollection As ManagementObjectCollection = searchPrinters.Get()
                                         For Each printer As ManagementObject In printerCollection
-                                            rptHold.PrintOptions.PrinterName = printer("name")
+                                            rptHoldFilter.PrintOptions.PrinterName = printer("name")
                                         Next
                                     Catch
                                     End Try
@@ -727,6 +740,9 @@ Partial Public Class PrintCrystalReport
                                 End Try
 
                                 rptHoldFilter.PrintToPrinter(1, True, 1, 5)
+                                CloseReport(HoldCrystalReportsFilter)
+                                CloseReport(HoldCrystalReportsFilterWithOutCustomerId)
+                                CloseReport(HoldCrystalReportsFilterArabic)
                                 rptHoldFilter.Close()
                                 rptHoldFilter.Dispose()
                                 System.GC.Collect()
@@ -740,7 +756,7 @@ Partial Public Class PrintCrystalReport
 
                 End If
                 ' This cleanup runs only when PrintHold is 1 and no earlier step has thrown.
-                ' Otherwise the reports and the three tables are not disposed in this method.
+                ' Otherwise the three tables are not disposed in this method.
                 rptHold.Close()
                 rptHold.Dispose()
                 System.GC.Collect()
@@ -749,11 +765,25 @@ Partial Public Class PrintCrystalReport
                 dtIncreasedHold.Dispose()
 
             End If
+            Finally
+                CloseReport(rptHoldEmpty)
+                CloseReport(HoldCrystalReports)
+                CloseReport(HoldCrystalReportsWithOutCustomerId)
+                CloseReport(HoldCrystalReportsArabic)
+            End Try
         Catch ex As Exception
 
         End Try
 
 
+    End Sub
+
+    Private Shared Sub CloseReport(ByVal rpt As ReportDocument)
+        Try
+            rpt.Close()
+            rpt.Dispose()
+        Catch
+        End Try
     End Sub
 
 End Class
