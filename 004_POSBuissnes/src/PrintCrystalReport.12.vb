@@ -144,10 +144,10 @@ Partial Public Class PrintCrystalReport
         ' One instance of each report class is shared by the new, cancel and add sections on the
         ' single hold printer. Each section sets its own data source and then assigns the instance
         ' to doc1.
-        Dim doc1 As New CrystalDecisions.CrystalReports.Engine.ReportDocument
         Dim daReportCashiering As New HoldCrystalReports
         Dim daReportCashieringArabic As New HoldCrystalReportsArabic
         Dim daReportCashieringWithCustomerName As New HoldCrystalReportsWithCustomerName
+        Dim doc1 As CrystalDecisions.CrystalReports.Engine.ReportDocument = daReportCashiering
         ' All printing and the final disposal happen only when PrintHold is 1. Otherwise the
         ' temporary tables are still written but nothing is printed.
         If PrintHold = 1 Then
@@ -258,7 +258,7 @@ Partial Public Class PrintCrystalReport
                         dtOrdersByPrinterName = POSDataAccess.PrintCrystalReportDataAcces.Get_ItemOfHoldOrderByPrinterName(dtAllPrinterInstallOnComputer.Rows(CountPrinterName)("PrinterNameTex"), HoldNumber)
                         If dtOrdersByPrinterName.Rows.Count > 0 Then
                             Dim PrintTwice As Integer = 0
-                            Dim dodod As New CrystalDecisions.CrystalReports.Engine.ReportDocument
+                            Dim dodod As CrystalDecisions.CrystalReports.Engine.ReportDocument
                             Dim daReportCashieringdodod As New HoldCrystalReports
                             Dim daReportCashieringArabicdodod As New HoldCrystalReportsArabic
                             Dim daReportCashieringWithCustomerNamedodod As New HoldCrystalReportsWithCustomerName
@@ -322,7 +322,7 @@ Partial Public Class PrintCrystalReport
                                     Dim search As New ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & PrinterNameTex & "%'")
                                     Dim mycol As ManagementObjectCollection = search.Get()
                                     For Each queryObj As ManagementObject In mycol
-                                        doc1.PrintOptions.PrinterName = queryObj("name")
+                                        dodod.PrintOptions.PrinterName = queryObj("name")
                                     Next
 
                                 Catch exc As Exception
@@ -348,6 +348,9 @@ Partial Public Class PrintCrystalReport
                             dodod.PrintToPrinter(1, True, 1, 5)
                             dodod.Close()
                             dodod.Dispose()
+                            daReportCashieringdodod.Dispose()
+                            daReportCashieringArabicdodod.Dispose()
+                            daReportCashieringWithCustomerNamedodod.Dispose()
                             GC.Collect()
 
                             dtOrdersByPrinterName.Dispose()
@@ -512,7 +515,7 @@ Partial Public Class PrintCrystalReport
                                     Dim search As New ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & PrinterNameTex & "%'")
                                     Dim mycol As ManagementObjectCollection = search.Get()
                                     For Each queryObj As ManagementObject In mycol
-                                        doc1.PrintOptions.PrinterName = queryObj("name")
+                                        dodod.PrintOptions.PrinterName = queryObj("name")
                                     Next
 
                                 Catch exc As Exception
@@ -703,7 +706,7 @@ Partial Public Class PrintCrystalReport
                                     Dim search As New ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & PrinterNameTex & "%'")
                                     Dim mycol As ManagementObjectCollection = search.Get()
                                     For Each queryObj As ManagementObject In mycol
-                                        doc1.PrintOptions.PrinterName = queryObj("name")
+                                        dodod.PrintOptions.PrinterName = queryObj("name")
                                     Next
 
                                 Catch exc As Exception
@@ -740,6 +743,9 @@ Partial Public Class PrintCrystalReport
             dtAdded.Dispose()
 
         End If
+        daReportCashiering.Dispose()
+        daReportCashieringArabic.Dispose()
+        daReportCashieringWithCustomerName.Dispose()
     End Sub
 
 #End Region
