@@ -138,12 +138,14 @@ Partial Public Class PrintCrystalReport
         ' swap in their own data source. ReportHold ends up pointing at whichever instance was
         ' used last.
         Dim ReportHold = New CrystalDecisions.CrystalReports.Engine.ReportDocument()
+        Dim ReportHoldFirst As CrystalDecisions.CrystalReports.Engine.ReportDocument = ReportHold
         Dim CrystalNewOrder As New HoldCrystalReports
         Dim cryDeleteOrder As New HoldCrystalReportsWithCustomerName
         Dim CryAddOrderArabic As New HoldCrystalReportsArabic
 
         ' The temp-table writes above happen whatever this setting is. Only printing, and the
         ' disposal of the three change tables at the end, depend on PrintHold being 1.
+        Try
         If PrintHold = 1 Then
             If dtOrderNew.Rows.Count > 0 Then
                 ' A value of 1 sends the whole ticket to PrintHoldPrinterName. Any other value
@@ -183,7 +185,7 @@ Partial Public Class PrintCrystalReport
                     End If
 
                     If PrintHoldLanguage = 1 Then
-                        ReportHold.SetParameterValue("StatusOfHold", "'" & ChangeReports("ParamStatusOfHold") & "'")
+                        ReportHold.SetParameterValue("StatusOfHold", ChangeReports("ParamStatusOfHold"))
                         ' Cancel is left blank on new-order and addition tickets. Only removal
                         ' tickets fill it.
                         ReportHold.SetParameterValue("Cancel", " ")
@@ -262,9 +264,11 @@ Partial Public Class PrintCrystalReport
 
                             Dim intj As Integer = 0
                             Dim ReportHoldFac = New CrystalDecisions.CrystalReports.Engine.ReportDocument()
+                            Dim ReportHoldFacFirst As CrystalDecisions.CrystalReports.Engine.ReportDocument = ReportHoldFac
                             Dim CrystalNewOrderfac As New HoldCrystalReports
                             Dim CryAddOrderArabicfac As New HoldCrystalReportsArabic
                             Dim cryDeleteOrderfac As New HoldCrystalReportsWithCustomerName
+                            Try
                             If nR_ID = -1 Then
                                 If PrintHoldLanguage = 1 Then
                                     CrystalNewOrderfac.SetDataSource(dtHold)
@@ -294,7 +298,7 @@ Partial Public Class PrintCrystalReport
                             End If
 
                             If PrintHoldLanguage = 1 Then
-                                ReportHoldFac.SetParameterValue("StatusOfHold", "'" & ChangeReports("ParamStatusOfHold") & "'")
+                                ReportHoldFac.SetParameterValue("StatusOfHold", ChangeReports("ParamStatusOfHold"))
 
                                 ReportHoldFac.SetParameterValue("Cancel", " ")
 
@@ -321,6 +325,7 @@ Partial Public Class PrintCrystalReport
                                 ReportHoldFac.PrintOptions.PrinterName = stPointsPrinter.Rows(r)("PrinterNameTex")
 
                             Catch ex As Exception
+                                Dim Found As Boolean = False
                                 Try
                                     Dim printerName As String = stPointsPrinter.Rows(r)("PrinterNameTex")
                                     Dim query As New ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & EscapeWqlValue(printerName) & "%'")
@@ -328,26 +333,29 @@ Partial Public Class PrintCrystalReport
                                     Dim queryCollection As ManagementObjectCollection = query.Get
 
                                     For Each mo As ManagementObject In queryCollection
-                                        ReportHold.PrintOptions.PrinterName = mo("name")
+                                        ReportHoldFac.PrintOptions.PrinterName = mo("name")
+                                        Found = True
 
                                     Next
                                 Catch exp As Exception
 
                                 End Try
 
-                                Try
-                                    Dim query As New ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & EscapeWqlValue(PrintInvoicePrinterNameWithOutTDS) & "%'")
+                                If Not Found Then
+                                    Try
+                                        Dim query As New ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & EscapeWqlValue(PrintInvoicePrinterNameWithOutTDS) & "%'")
 
-                                    Dim queryCollection As ManagementObjectCollection = query.Get
+                                        Dim queryCollection As ManagementObjectCollection = query.Get
 
-                                    For Each mo As ManagementObject In queryCollection
-                                        ReportHold.PrintOptions.PrinterName = mo("name")
+                                        For Each mo As ManagementObject In queryCollection
+                                            ReportHoldFac.PrintOptions.PrinterName = mo("name")
 
 
-                                    Next
-                                Catch exp As Exception
+                                        Next
+                                    Catch exp As Exception
 
-                                End Try
+                                    End Try
+                                End If
                             End Try
 
                             ' Each station report is closed and disposed, and a collection is
@@ -356,6 +364,16 @@ Partial Public Class PrintCrystalReport
                             ReportHoldFac.PrintToPrinter(1, True, 1, 5)
                             ReportHoldFac.Close()
                             ReportHoldFac.Dispose()
+                            Finally
+                                ReportHoldFacFirst.Close()
+                                ReportHoldFacFirst.Dispose()
+                                CrystalNewOrderfac.Close()
+                                CrystalNewOrderfac.Dispose()
+                                CryAddOrderArabicfac.Close()
+                                CryAddOrderArabicfac.Dispose()
+                                cryDeleteOrderfac.Close()
+                                cryDeleteOrderfac.Dispose()
+                            End Try
                             GC.Collect()
                             dtHold.Dispose()
                         End If
@@ -400,10 +418,10 @@ Partial Public Class PrintCrystalReport
                     ReportHold.SetParameterValue("HoldNumber", POSDataAccess.Hold_Table_DataAcces.GetHoldName(HoldNumber))
 
                     If PrintHoldLanguage = 1 Then
-                        ReportHold.SetParameterValue("StatusOfHold", "'" & ChangeReports("ParamStatusOfHoldDel") & "'")
+                        ReportHold.SetParameterValue("StatusOfHold", ChangeReports("ParamStatusOfHoldDel"))
                         ' Only removal tickets fill Cancel, on both the English and the Arabic
                         ' paths.
-                        ReportHold.SetParameterValue("Cancel", "'" & ChangeReports("ParamCancel") & "'")
+                        ReportHold.SetParameterValue("Cancel", ChangeReports("ParamCancel"))
                     Else
                         ReportHold.SetParameterValue("StatusOfHold", "*****__ حذف من الطلب__***** ")
                         ReportHold.SetParameterValue("Cancel", "  الغاء الطلب  ")
@@ -487,8 +505,8 @@ Partial Public Class PrintCrystalReport
 
                             End If
                             If PrintHoldLanguage = 1 Then
-                                ReportHoldFac.SetParameterValue("StatusOfHold", "'" & ChangeReports("ParamStatusOfHoldDel") & "'")
-                                ReportHoldFac.SetParameterValue("Cancel", "'" & ChangeReports("ParamCancel") & "'")
+                                ReportHoldFac.SetParameterValue("StatusOfHold", ChangeReports("ParamStatusOfHoldDel"))
+                                ReportHoldFac.SetParameterValue("Cancel", ChangeReports("ParamCancel"))
 
                             Else
                                 ReportHoldFac.SetParameterValue("StatusOfHold", "*****__ حذف من الطلب__***** ")
@@ -519,7 +537,7 @@ Partial Public Class PrintCrystalReport
                                     Dim queryCollection As ManagementObjectCollection = query.Get
 
                                     For Each mo As ManagementObject In queryCollection
-                                        ReportHold.PrintOptions.PrinterName = mo("name")
+                                        ReportHoldFac.PrintOptions.PrinterName = mo("name")
 
                                     Next
                                 Catch exp As Exception
@@ -569,7 +587,7 @@ Partial Public Class PrintCrystalReport
                     ReportHold.SetParameterValue("HoldNumber", POSDataAccess.Hold_Table_DataAcces.GetHoldName(HoldNumber))
 
                     If PrintHoldLanguage = 1 Then
-                        ReportHold.SetParameterValue("StatusOfHold", "'" & ChangeReports("ParamStatusOfHoldAdd") & "'")
+                        ReportHold.SetParameterValue("StatusOfHold", ChangeReports("ParamStatusOfHoldAdd"))
                         ReportHold.SetParameterValue("Cancel", " ")
                     Else
                         ReportHold.SetParameterValue("StatusOfHold", "&&& اضافة الى الطلب &&&")
@@ -651,7 +669,7 @@ Partial Public Class PrintCrystalReport
 
                             End If
                             If PrintHoldLanguage = 1 Then
-                                ReportHoldFac.SetParameterValue("StatusOfHold", "'" & ChangeReports("ParamStatusOfHoldAdd") & "'")
+                                ReportHoldFac.SetParameterValue("StatusOfHold", ChangeReports("ParamStatusOfHoldAdd"))
                                 ReportHoldFac.SetParameterValue("Cancel", " ")
                             Else
                                 ReportHoldFac.SetParameterValue("StatusOfHold", "&&& اضافة الى الطلب &&&")
@@ -671,7 +689,7 @@ Partial Public Class PrintCrystalReport
 
                                     For Each mo As ManagementObject In queryCollection
 
-                                        ReportHold.PrintOptions.PrinterName = mo("name")
+                                        ReportHoldFac.PrintOptions.PrinterName = mo("name")
                                     Next
                                 Catch exp As Exception
 
@@ -704,7 +722,7 @@ Partial Public Class PrintCrystalReport
                                     Dim queryCollection As ManagementObjectCollection = query.Get
 
                                     For Each mo As ManagementObject In queryCollection
-                                        ReportHold.PrintOptions.PrinterName = mo("name")
+                                        ReportHoldFac.PrintOptions.PrinterName = mo("name")
 
                                     Next
                                 Catch exp As Exception
@@ -736,6 +754,16 @@ Partial Public Class PrintCrystalReport
             dtAddOrder.Dispose()
 
         End If
+        Finally
+            ReportHoldFirst.Close()
+            ReportHoldFirst.Dispose()
+            CrystalNewOrder.Close()
+            CrystalNewOrder.Dispose()
+            cryDeleteOrder.Close()
+            cryDeleteOrder.Dispose()
+            CryAddOrderArabic.Close()
+            CryAddOrderArabic.Dispose()
+        End Try
     End Sub
 
     ''' <summary>
