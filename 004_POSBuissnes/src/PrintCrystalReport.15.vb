@@ -48,11 +48,12 @@ Partial Public Class PrintCrystalReport
             ' of deletions shares the same number.
             Dim MaxOrdeNo As Integer = Invoice.GetMaxOrderNo(HoldNumber)
             For i = 0 To dtDelete.Rows.Count - 1
+                ThisItemRepeatted = False
                 For j = 0 To dtInformation.Rows.Count - 1
-                    ' A line matches a deleted row by item name, and any line with zero quantity
-                    ' matches every deleted row. With two deleted rows, a zero-quantity line is
-                    ' written twice. Each write passes status 3.
-                    If dtInformation.Rows(j)("ItemName") = dtDelete.Rows(i)("Product_Desc") Or dtInformation.Rows(j)("Quantity") = 0 Then
+                    ' A line matches a deleted row by item name. A line whose quantity dropped to
+                    ' zero is a deleted row itself, so it is written once. Each write passes
+                    ' status 3.
+                    If dtInformation.Rows(j)("ItemName") = dtDelete.Rows(i)("Product_Desc") Then
                         POSDataAccess.InvoiceDataAcces.AddNewTempSlaveWaterTable(dtInformation.Rows(j)("SalePrice"), HoldNumber, dtInformation.Rows(j)("Barcode"),
                                                                           dtInformation.Rows(j)("ItemName"), dtInformation.Rows(j)("G_ID"), dtInformation.Rows(j)("Unit_No"),
                                                                           dtInformation.Rows(j)("Quantity"),
@@ -90,6 +91,7 @@ Partial Public Class PrintCrystalReport
             Next
         End If
         Dim rptTable As New ReportDocument
+        Dim rptTableInitial As ReportDocument = rptTable
         Dim rpDocument As New MaintenanceCrystalReportsLabel
         Dim rpDocumentWithCustomerName As New MaintenanceCrystalReportsWithCustomerNameLabel
         Dim rpDocumentArabic As New MaintenanceCrystalReportsArabicLabel
@@ -106,6 +108,7 @@ Partial Public Class PrintCrystalReport
         ' printing is switched off. Any value other than 0 or 1 also skips printing, because the
         ' block below requires exactly 1.
         If CInt(GeneralObject(210)) = 0 Then
+            CloseReportDocuments(rptTableInitial, rpDocument, rpDocumentWithCustomerName, rpDocumentArabic)
             Exit Sub
         End If
         If (CInt(GeneralObject(210)) = 1) Then
@@ -163,9 +166,8 @@ Partial Public Class PrintCrystalReport
                         rptTable.PrintOptions.PrinterName = PrinterName
                     Catch ex As Exception
                         Try
-                            ' This fallback searches for BarcodePrintOption_PrinterA10Name, not
-                            ' for PrinterName.
-                            Dim searcher As New Management.ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & BarcodePrintOption_PrinterA10Name & "%'")
+                            ' This fallback searches for PrinterName.
+                            Dim searcher As New Management.ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & PrinterName & "%'")
                             Dim col As Management.ManagementObjectCollection = searcher.Get
                             For Each printer As Management.ManagementObject In col
                                 rptTable.PrintOptions.PrinterName = printer("name")
@@ -259,7 +261,7 @@ Partial Public Class PrintCrystalReport
                                     Dim searcher As New Management.ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & KitchenPrinterName & "%'")
                                     Dim col As Management.ManagementObjectCollection = searcher.Get
                                     For Each printerObject As Management.ManagementObject In col
-                                        rptTable.PrintOptions.PrinterName = printerObject("name")
+                                        rptTable2.PrintOptions.PrinterName = printerObject("name")
                                     Next
                                 Catch exPrinter As Exception
                                 End Try
@@ -276,9 +278,12 @@ Partial Public Class PrintCrystalReport
                             ' Each per-printer report is printed, closed and disposed before the
                             ' next printer is handled. GC.Collect then runs, so only one of these
                             ' documents stays open at a time.
-                            rptTable2.PrintToPrinter(1, True, 1, 5)
-                            rptTable2.Close()
-                            rptTable2.Dispose()
+                            Try
+                                rptTable2.PrintToPrinter(1, True, 1, 5)
+                            Finally
+                                rptTable2.Close()
+                                rptTable2.Dispose()
+                            End Try
                             GC.Collect()
                             dt.Dispose()
                         End If
@@ -406,7 +411,7 @@ Partial Public Class PrintCrystalReport
                                     Dim searcher As New Management.ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & KitchenPrinterName & "%'")
                                     Dim col As Management.ManagementObjectCollection = searcher.Get
                                     For Each printerObject As Management.ManagementObject In col
-                                        rptTable.PrintOptions.PrinterName = printerObject("name")
+                                        rptTable2.PrintOptions.PrinterName = printerObject("name")
                                     Next
                                 Catch exPrinter As Exception
                                 End Try
@@ -482,11 +487,11 @@ Partial Public Class PrintCrystalReport
                         rptTable.SetParameterValue("CaptionType", LetterInTheHoldBuissnes)
                     End If
                     ' Only this print call is wrapped. A failure while printing the single-printer
-                    ' added-items ticket is swallowed, while failures on the other tickets
-                    ' propagate to the caller.
+                    ' added-items ticket is passed on to the caller, as on the other tickets.
                     Try
                         rptTable.PrintToPrinter(1, True, 1, 5)
                     Catch ex As Exception
+                        Throw
                     End Try
                 Else
                     Dim dtPrinter As DataTable
@@ -564,7 +569,7 @@ Partial Public Class PrintCrystalReport
                                     Dim searcher As New Management.ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & KitchenPrinterName & "%'")
                                     Dim col As Management.ManagementObjectCollection = searcher.Get
                                     For Each printerObject As Management.ManagementObject In col
-                                        rptTable.PrintOptions.PrinterName = printerObject("name")
+                                        rptTable2.PrintOptions.PrinterName = printerObject("name")
                                     Next
                                 Catch exPrinter As Exception
                                 End Try
@@ -581,15 +586,24 @@ Partial Public Class PrintCrystalReport
 
             End If
 
-            ' rptTable is shared by all three single-printer sections and is released once, here,
-            ' after the last ticket. The three change tables from GetTable are disposed with it.
-            rptTable.Close()
-            rptTable.Dispose()
+            ' rptTable is shared by all three single-printer sections. It and the report documents
+            ' created above are released once, here, after the last ticket. The three change
+            ' tables from GetTable are disposed with it.
+            CloseReportDocuments(rptTableInitial, rptTable, rpDocument, rpDocumentWithCustomerName, rpDocumentArabic)
             GC.Collect()
             dtTable.Dispose()
             dtDelete.Dispose()
             dtTempOrder.Dispose()
         End If
+    End Sub
+
+    Private Shared Sub CloseReportDocuments(ByVal ParamArray docs() As ReportDocument)
+        For i As Integer = 0 To docs.Length - 1
+            If docs(i) IsNot Nothing AndAlso Array.IndexOf(docs, docs(i)) = i Then
+                docs(i).Close()
+                docs(i).Dispose()
+            End If
+        Next
     End Sub
 
 
