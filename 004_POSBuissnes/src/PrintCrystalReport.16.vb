@@ -55,19 +55,19 @@ Partial Public Class PrintCrystalReport
 
             'Update All Exict QTY OR Desc By Spasfic  HoldNumber 
             For k As Integer = 0 To dtslaveupdate.Rows.Count - 1
+                IsSave = False
 
                 For j As Integer = 0 To dtInformation.Rows.Count - 1
-                    ' A line matches by name, or whenever its Quantity is 0. A zero-quantity line
-                    ' therefore matches every update row: with 3 update rows it is written 3
-                    ' times.
-                    If dtInformation.Rows(j)("ItemName") = dtslaveupdate.Rows(k)("Product_Desc") Or dtInformation.Rows(j)("Quantity") = 0 Then
+                    ' A line matches by name only, so a zero-quantity line is written once, by
+                    ' its own update row.
+                    If dtInformation.Rows(j)("ItemName") = dtslaveupdate.Rows(k)("Product_Desc") Then
                         POSDataAccess.InvoiceDataAcces.AddNewTempSlaveWaterTable(dtInformation.Rows(j)("SalePrice"), HoldNumber, dtInformation.Rows(j)("Barcode"), dtInformation.Rows(j)("ItemName"), dtInformation.Rows(j)("G_ID"), dtInformation.Rows(j)("Unit_No"), dtInformation.Rows(j)("Quantity"), dtInformation.Rows(j)("Services"), dtInformation.Rows(j)("P_Cost"), dtInformation.Rows(j)("Discount"), dtInformation.Rows(j)("Tax"), True, dtInformation.Rows(j)("Price_Type"), dtInformation.Rows(j)("P_ID"), dtInformation.Rows(j)("NumberOfPrint"), dtInformation.Rows(j)("OldHoldNumber"), dtInformation.Rows(j)("QtyInHold"), j, dtInformation.Rows(j)("isFamilyCombo"), CustomerName, False, MaxOrderNo, 3, WaterID, TabelSetNo)
                         IsSave = True
 
                     End If
 
                 Next
-                ' IsSave starts False once per call and is only ever set to True.
+                ' IsSave is reset to False for each update row.
                 If Not IsSave Then
                     ' This is the fallback when nothing has matched. The row is built from
                     ' dtslaveupdate's own Product_Desc, SubCategorieId and P_Qty, with price,
@@ -120,6 +120,10 @@ Partial Public Class PrintCrystalReport
         ' the recording. A value other than 0 or 1 also prints nothing, and it skips the cleanup
         ' at the end of the method.
         If CInt(ComputerProgramsetting(211)) = 0 Then
+            Report.Dispose()
+            RepHoldMaintenance.Dispose()
+            RepHoldMaintenanceWithCustomer.Dispose()
+            RepHoldMaintenanceArabic.Dispose()
             Exit Sub
         End If
 
@@ -184,7 +188,7 @@ Partial Public Class PrintCrystalReport
                     End If
 
                     If StatusOfHold = 1 Then
-                        Report.SetParameterValue("StatusOfHold", "'" & ChangeReports("ParamStatusOfHold") & "'")
+                        Report.SetParameterValue("StatusOfHold", ChangeReports("ParamStatusOfHold"))
                         Report.SetParameterValue("Cancel", " ")
                     Else
                         Report.SetParameterValue("StatusOfHold", " جديد ")
@@ -230,10 +234,11 @@ Partial Public Class PrintCrystalReport
                         ' one copy of pages 1 to 5, so a slip longer than 5 pages is cut.
                         Report.PrintToPrinter(1, True, 1, 5)
                         ' This runs only if the print above returned. An exception from either
-                        ' call is swallowed, so a failed print leaves no trace.
+                        ' call is shown to the user in a message box.
                         MaintenanceBarcode(dtInformation, HoldNumber, CustomerName, OrderNo, LetterInTheHoldBuissnes, WaterID, TabelSetNo, CompID, BranchID)
 
                     Catch ex As Exception
+                        MsgBox(ex.Message)
                     End Try
                 Else
                     'AllItem In One or Orderpaner
@@ -249,7 +254,7 @@ Partial Public Class PrintCrystalReport
                             Dim j As Integer = 0
                             ' Report objects are created per printer and closed and disposed after
                             ' printing, so no slip carries data from a previous printer.
-                            Dim Reports As New CrystalDecisions.CrystalReports.Engine.ReportDocument
+                            Dim Reports As CrystalDecisions.CrystalReports.Engine.ReportDocument
                             Dim RepHoldMaintenances As New MaintenanceCrystalReports
                             Dim RepHoldMaintenanceArabics As New MaintenanceCrystalReportsArabic
                             Dim RepHoldMaintenanceWithCustomers As New MaintenanceCrystalReportsWithCustomerName
@@ -327,6 +332,7 @@ Partial Public Class PrintCrystalReport
                             Try
                                 Reports.PrintOptions.PrinterName = RepHoldOrderPrinterName
                             Catch ex As Exception
+                                Dim RowPrinterFound As Boolean = False
                                 Try
                                     Dim PrinterName As String = dtAllPrinters.Rows(i1).Item("PrinterNameTex")
                                     Dim searcher As New Management.ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & PrinterName & "%'")
@@ -334,29 +340,36 @@ Partial Public Class PrintCrystalReport
 
                                     For Each queryObj As Management.ManagementObject In dd
                                         Reports.PrintOptions.PrinterName = queryObj("name")
+                                        RowPrinterFound = True
                                     Next
                                 Catch ex2 As Exception
                                 End Try
-                                ' This second search runs whenever the first assignment failed,
-                                ' even after the row's own printer was found. Any match replaces
-                                ' that printer, so PrintInvoicePrinterNameWithOutTDS decides when
-                                ' both names match.
-                                Try
-                                    Dim searcher As New Management.ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & PrintInvoicePrinterNameWithOutTDS & "%'")
-                                    Dim dd As Management.ManagementObjectCollection = searcher.Get()
+                                ' This second search runs only when the row's own printer was
+                                ' not found.
+                                If Not RowPrinterFound Then
+                                    Try
+                                        Dim searcher As New Management.ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & PrintInvoicePrinterNameWithOutTDS & "%'")
+                                        Dim dd As Management.ManagementObjectCollection = searcher.Get()
 
-                                    For Each queryObj As Management.ManagementObject In dd
-                                        Reports.PrintOptions.PrinterName = queryObj("name")
-                                    Next
-                                Catch ex2 As Exception
-                                End Try
+                                        For Each queryObj As Management.ManagementObject In dd
+                                            Reports.PrintOptions.PrinterName = queryObj("name")
+                                        Next
+                                    Catch ex2 As Exception
+                                    End Try
+                                End If
                             End Try
 
-                            ' This is outside any Try. An exception ends the loop and the method,
-                            ' so later printers get no slip and the shared Report is never closed.
-                            Reports.PrintToPrinter(1, True, 1, 5)
+                            ' A print error is shown and the loop goes on to the next printer.
+                            Try
+                                Reports.PrintToPrinter(1, True, 1, 5)
+                            Catch ex As Exception
+                                MsgBox(ex.Message)
+                            End Try
                             Reports.Close()
                             Reports.Dispose()
+                            RepHoldMaintenances.Dispose()
+                            RepHoldMaintenanceArabics.Dispose()
+                            RepHoldMaintenanceWithCustomers.Dispose()
                             GC.Collect()
                             DtOrderSentToPrinters.Dispose()
                         End If
