@@ -41,10 +41,8 @@ Partial Public Class PrintCrystalReport
             For i As Integer = 0 To dtDeleteHeader.Rows.Count - 1
                 Dim record_found As Boolean = False
                 For j As Integer = 0 To dtInformation.Rows.Count - 1
-                    ' Because this test uses Or, any line with quantity 0 is saved once for every
-                    ' removed header row, whatever its name. A named line is saved once per header
-                    ' row whose Product_Desc equals its ItemName.
-                    If dtInformation.Rows(j).Item("ItemName") = dtDeleteHeader.Rows(i).Item("Product_Desc") Or dtInformation.Rows(j).Item("Quantity") = 0 Then
+                    ' A line is saved once per header row whose Product_Desc equals its ItemName.
+                    If dtInformation.Rows(j).Item("ItemName") = dtDeleteHeader.Rows(i).Item("Product_Desc") Then
                         POSDataAccess.InvoiceDataAcces.AddNewDTempSlaveTable(dtInformation.Rows(j).Item("SalePrice"), HoldNumber, dtInformation.Rows(j).Item("Barcode"), dtInformation.Rows(j).Item("ItemName"), dtInformation.Rows(j).Item("G_ID"), dtInformation.Rows(j).Item("Unit_No"), dtInformation.Rows(j).Item("Quantity"), dtInformation.Rows(j).Item("Services"), dtInformation.Rows(j).Item("P_Cost"), dtInformation.Rows(j).Item("Discount"), dtInformation.Rows(j).Item("Tax"), True, dtInformation.Rows(j).Item("Price_Type"), dtInformation.Rows(j).Item("P_ID"), dtInformation.Rows(j).Item("NumberOfPrint"), dtInformation.Rows(j).Item("OldHoldNumber"), dtInformation.Rows(j).Item("QtyInHold"), j, dtInformation.Rows(j).Item("isFamilyCombo"), CustomerName, False, MaxOrderNoHold, 3)
                         record_found = True
                     End If
@@ -83,7 +81,8 @@ Partial Public Class PrintCrystalReport
         Dim rptDeliveryCrystalReportsWithCustomerName As DeliveryCrystalReportsWithCustomerName = New DeliveryCrystalReportsWithCustomerName
         Dim rptDeliveryCrystalReportsArabic As DeliveryCrystalReportsArabic = New DeliveryCrystalReportsArabic
         ' Nothing prints unless PrintHold is 1, but the temp tables above are written either way.
-        ' The header tables and rptDocument are closed and disposed only inside this block.
+        ' The header tables, templates and rptDocument are closed and disposed after this block.
+        Try
         If PrintHold = 1 Then
             If dtAddHeader.Rows.Count > 0 Then
                 ' A value of 1 sends the whole ticket to PrintHoldPrinterName. Any other value
@@ -197,7 +196,7 @@ Partial Public Class PrintCrystalReport
                             Dim copyPrinting As Integer = 0
                             ' Fresh template objects are made for each printer so that one
                             ' printer's rows and parameters never carry over to the next.
-                            Dim rptPrinterDocument As ReportDocument = New ReportDocument
+                            Dim rptPrinterDocument As ReportDocument = Nothing
                             Dim rptPrinterDelivery As DeliveryCrystalReports = New DeliveryCrystalReports
                             Dim rptPrinterDeliveryArabic As DeliveryCrystalReportsArabic = New DeliveryCrystalReportsArabic
                             Dim rptPrinterDeliveryWithCustomerName As DeliveryCrystalReportsWithCustomerName = New DeliveryCrystalReportsWithCustomerName
@@ -256,6 +255,7 @@ Partial Public Class PrintCrystalReport
                             Try
                                 rptPrinterDocument.PrintOptions.PrinterName = dtSetting.Rows(i).Item("PrinterNameTex")
                             Catch ex As Exception
+                                Dim kitchenFound As Boolean = False
                                 Try
                                     Dim prononame As String = dtSetting.Rows(i).Item("PrinterNameTex")
 
@@ -266,25 +266,27 @@ Partial Public Class PrintCrystalReport
                                     prs = prq.Get()
                                     For Each pr In prs
                                         rptPrinterDocument.PrintOptions.PrinterName = pr("name")
+                                        kitchenFound = True
                                     Next
                                 Catch e2 As Exception
                                 End Try
-                                ' This second search runs whenever the exact assigned name failed,
-                                ' even after the first search matched. A match on
-                                ' PrintInvoicePrinterNameWithOutTDS replaces the kitchen match, so
-                                ' the last successful search decides the printer.
-                                Try
-                                    Dim pr As System.Management.ManagementObject
-                                    Dim prs As System.Management.ManagementObjectCollection
-                                    Dim prq As System.Management.ManagementObjectSearcher
-                                    prq = New System.Management.ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & Replace(Replace(PrintInvoicePrinterNameWithOutTDS, "\", "\\"), "'", "\'") & "%'")
-                                    prs = prq.Get()
-                                    For Each pr In prs
-                                        rptPrinterDocument.PrintOptions.PrinterName = pr("name")
-                                    Next
-                                Catch ex43 As Exception
+                                ' This second search runs only when the first search matched no
+                                ' printer. A match on PrintInvoicePrinterNameWithOutTDS is then
+                                ' used for the kitchen ticket.
+                                If Not kitchenFound Then
+                                    Try
+                                        Dim pr As System.Management.ManagementObject
+                                        Dim prs As System.Management.ManagementObjectCollection
+                                        Dim prq As System.Management.ManagementObjectSearcher
+                                        prq = New System.Management.ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & Replace(Replace(PrintInvoicePrinterNameWithOutTDS, "\", "\\"), "'", "\'") & "%'")
+                                        prs = prq.Get()
+                                        For Each pr In prs
+                                            rptPrinterDocument.PrintOptions.PrinterName = pr("name")
+                                        Next
+                                    Catch ex43 As Exception
 
-                                End Try
+                                    End Try
+                                End If
 
                             End Try
                             rptPrinterDocument.PrintToPrinter(1, True, 1, 5)
@@ -294,6 +296,9 @@ Partial Public Class PrintCrystalReport
                             ' list.
                             rptPrinterDocument.Close()
                             rptPrinterDocument.Dispose()
+                            If rptPrinterDelivery IsNot rptPrinterDocument Then rptPrinterDelivery.Dispose()
+                            If rptPrinterDeliveryArabic IsNot rptPrinterDocument Then rptPrinterDeliveryArabic.Dispose()
+                            If rptPrinterDeliveryWithCustomerName IsNot rptPrinterDocument Then rptPrinterDeliveryWithCustomerName.Dispose()
                             GC.Collect()
                             dt1.Dispose()
                         End If
@@ -384,7 +389,7 @@ Partial Public Class PrintCrystalReport
                         dt1 = PrintCrystalReportDataAcces.Get_ItemOfHoldOrderDeleteByPrinterName(dtSetting.Rows(i).Item("PrinterNameTex"), HoldNumber, dtDeleteHeader)
                         If dt1.Rows.Count > 0 Then
                             Dim copyPrinting As Integer = 0
-                            Dim rptPrinterDocument As ReportDocument = New ReportDocument
+                            Dim rptPrinterDocument As ReportDocument = Nothing
                             Dim rptPrinterDelivery As DeliveryCrystalReports = New DeliveryCrystalReports
                             Dim rptPrinterDeliveryArabic As DeliveryCrystalReportsArabic = New DeliveryCrystalReportsArabic
                             Dim rptPrinterDeliveryWithCustomerName As DeliveryCrystalReportsWithCustomerName = New DeliveryCrystalReportsWithCustomerName
@@ -456,6 +461,9 @@ Partial Public Class PrintCrystalReport
 
                             rptPrinterDocument.Close()
                             rptPrinterDocument.Dispose()
+                            If rptPrinterDelivery IsNot rptPrinterDocument Then rptPrinterDelivery.Dispose()
+                            If rptPrinterDeliveryArabic IsNot rptPrinterDocument Then rptPrinterDeliveryArabic.Dispose()
+                            If rptPrinterDeliveryWithCustomerName IsNot rptPrinterDocument Then rptPrinterDeliveryWithCustomerName.Dispose()
                             GC.Collect()
                             dt1.Dispose()
                         End If
@@ -539,7 +547,7 @@ Partial Public Class PrintCrystalReport
                         dt1 = PrintCrystalReportDataAcces.Get_ItemOfHoldOrderAddByPrinterName(dtSetting.Rows(i).Item("PrinterNameTex"), HoldNumber, dtEditHeader)
                         If dt1.Rows.Count > 0 Then
                             Dim copyPrinting As Integer = 0
-                            Dim rptPrinterDocument As ReportDocument = New ReportDocument
+                            Dim rptPrinterDocument As ReportDocument = Nothing
                             Dim rptPrinterDelivery As DeliveryCrystalReports = New DeliveryCrystalReports
                             Dim rptPrinterDeliveryArabic As DeliveryCrystalReportsArabic = New DeliveryCrystalReportsArabic
                             Dim rptPrinterDeliveryWithCustomerName As DeliveryCrystalReportsWithCustomerName = New DeliveryCrystalReportsWithCustomerName
@@ -638,6 +646,9 @@ Partial Public Class PrintCrystalReport
 
                             rptPrinterDocument.Close()
                             rptPrinterDocument.Dispose()
+                            If rptPrinterDelivery IsNot rptPrinterDocument Then rptPrinterDelivery.Dispose()
+                            If rptPrinterDeliveryArabic IsNot rptPrinterDocument Then rptPrinterDeliveryArabic.Dispose()
+                            If rptPrinterDeliveryWithCustomerName IsNot rptPrinterDocument Then rptPrinterDeliveryWithCustomerName.Dispose()
                             GC.Collect()
                             dt1.Dispose()
                         End If
@@ -648,14 +659,19 @@ Partial Public Class PrintCrystalReport
                 End If
             End If
 
-            ' This cleanup runs only when PrintHold is 1.
+        End If
+        Finally
+            ' This cleanup runs whether or not PrintHold is 1.
             rptDocument.Close()
             rptDocument.Dispose()
+            If rptDeliveryCrystalReports IsNot rptDocument Then rptDeliveryCrystalReports.Dispose()
+            If rptDeliveryCrystalReportsWithCustomerName IsNot rptDocument Then rptDeliveryCrystalReportsWithCustomerName.Dispose()
+            If rptDeliveryCrystalReportsArabic IsNot rptDocument Then rptDeliveryCrystalReportsArabic.Dispose()
             GC.Collect()
             dtAddHeader.Dispose()
             dtDeleteHeader.Dispose()
             dtEditHeader.Dispose()
-        End If
+        End Try
     End Sub
 
 
