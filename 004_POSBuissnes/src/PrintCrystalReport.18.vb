@@ -21,6 +21,10 @@ Partial Public Class PrintCrystalReport
         Dim ProgSettings() As String = programsettings.GetAllSettings(POSDataAccess.SharedModule.PointNumber, r_CompID, r_BranchID)
         Dim dt As New DataTable
         dt = SalesReportMaker.GetAllInformationAboutTax(CompanyIncludeTax, InvoiceID, "-1", "-1", ":", ":", point_No)
+        If dt.Rows.Count = 0 Then
+            dt.Dispose()
+            Return
+        End If
         Dim MyReport As New CrystalDecisions.CrystalReports.Engine.ReportDocument
         Dim MyReportWithTDS As New DetailsOfInvoice
         Dim MyReportNUWithTDS As New DetailsOfInvoiceNU
@@ -222,6 +226,9 @@ Partial Public Class PrintCrystalReport
                     End If
                 Catch ex As Exception
                     Debug.Print(ex.Message)
+                    MyReport.SetParameterValue("TotalPoints", "0")
+                    MyReport.SetParameterValue("CountPoints", "0")
+                    WriteError(ex.Message, LineNo, "PrintDetailsOfInvoiceByInvoiceID_FromRestMain, CustCard=" & CustCard & " CustNo=" & CustNo & " PointsCard=" & dt.Rows(0)("PointsCard").ToString, InvoiceID)
                 End Try
             Else
                 MyReport.SetParameterValue("TotalPoints", "0")
@@ -262,7 +269,7 @@ Partial Public Class PrintCrystalReport
                     WriteError(ex.Message, LineNo, "PrintDetailsOfInvoiceByInvoiceID", InvoiceID)
                 Catch ex2 As Exception
                     LineNo = 18
-                    WriteError(ex.Message, LineNo, "PrintDetailsOfInvoiceByInvoiceID", InvoiceID)
+                    WriteError(ex2.Message, LineNo, "PrintDetailsOfInvoiceByInvoiceID", InvoiceID)
                 End Try
             End Try
             LineNo = 19
@@ -280,6 +287,9 @@ Partial Public Class PrintCrystalReport
             ' The report is closed and disposed only after printing has been attempted.
             MyReport.Close()
             MyReport.Dispose()
+            For Each Rpt As ReportDocument In New ReportDocument() {MyReportWithTDS, MyReportNUWithTDS, MyReportWithoutTDS, MyReportNUWithoutTDS, MyReportArabic, MyReportArabicWithoutTDS, MyReportNUArabic, MyReportNUArabicWithoutTDS}
+                If Rpt IsNot MyReport Then Rpt.Dispose()
+            Next
             LineNo = 21
             GC.Collect()
             dt.Dispose()
