@@ -26,6 +26,7 @@ Partial Public Class PrintCrystalReport
         Dim rptIn As New CrystalDecisions.CrystalReports.Engine.ReportDocument
         Dim RPTReturnInvoice As New ReturnInvoiceCrystal
         Dim RPTReturnInvoiceArabic As New ReturnInvoiceCrystalArabic
+        rptIn.Dispose()
 
         If PrintOrderWithTDSLanguage = 1 Then
 
@@ -81,6 +82,8 @@ Partial Public Class PrintCrystalReport
         rptIn.PrintToPrinter(1, True, 1, 5)
         rptIn.Close()
         rptIn.Dispose()
+        RPTReturnInvoice.Dispose()
+        RPTReturnInvoiceArabic.Dispose()
         System.GC.Collect()
 
         dt.Dispose()
@@ -118,6 +121,7 @@ Partial Public Class PrintCrystalReport
                         Dim RPTUpDateInvoice As New InternalCrystalReports
                         Dim RPTUpDateInvoiceWithCustomerName As New InternalCrystalReportsWithCustomerName
                         Dim RPTUpDateInvoiceArabic As New InternalCrystalReportsArabic
+                        rptIn.Dispose()
 
                         If nR_ID = -1 Then  'Normal Order
 
@@ -203,6 +207,9 @@ Partial Public Class PrintCrystalReport
                         rptIn.PrintToPrinter(1, True, 1, 5)
                         rptIn.Close()
                         rptIn.Dispose()
+                        RPTUpDateInvoice.Dispose()
+                        RPTUpDateInvoiceWithCustomerName.Dispose()
+                        RPTUpDateInvoiceArabic.Dispose()
                         System.GC.Collect()
                         d.Dispose()
 
