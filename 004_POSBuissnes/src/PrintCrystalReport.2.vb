@@ -36,6 +36,7 @@ Partial Public Class PrintCrystalReport
             ' Row 0 of this table decides every layout and parameter choice below. If the table is
             ' empty, Rows(0) throws and the outer handler shows the error instead of printing.
             dt = SalesReportMaker.GetAllInformationAboutTax(CompanyIncludeTax, InvoiceID, "-1", "-1", ":", ":", point_No) '// Include All Information About This invoice.
+            Try
             Report = New ReportDocument
             InvoicePriceWithOutTDS = New InvoicePriceWithOutTDS
             InvoicePriceWithOutTDSNU = New InvoicePriceWithOutTDSNU
@@ -70,7 +71,6 @@ Partial Public Class PrintCrystalReport
                         Report.DataDefinition.FormulaFields("lblTax").Text = "'" & ChangeReports("lblTax") & "'"
                         Report.DataDefinition.FormulaFields("lblService").Text = "'" & ChangeReports("lblService") & "'"
                         Report.DataDefinition.FormulaFields("lblTotalPrice").Text = "'" & ChangeReports("lblTotalPrice") & "'"
-                        Report.Load("Rpt\InvoicePriceWithOutTDS.rpt", CrystalDecisions.Shared.OpenReportMethod.OpenReportByDefault)
                     Else
                         InvoicePriceWithOutTDSArabic.SetDataSource(dt)
                         Report = InvoicePriceWithOutTDSArabic
@@ -134,7 +134,7 @@ Partial Public Class PrintCrystalReport
 
                     ' With a limit of 50, a stored 49 is rewritten as 50 and printed as 50, while
                     ' a stored 50 is reset to 1 and printed as 1.
-                    If CInt(line) = CInt(st(199)) Then
+                    If CInt(line) >= CInt(st(199)) Then
                         File.Delete(Directory.GetCurrentDirectory + "\InvoiceCount.txt")
                         Using sw As StreamWriter = File.CreateText(path)
                             sw.WriteLine(1)
@@ -200,13 +200,13 @@ Partial Public Class PrintCrystalReport
                     ' sale.
                     If isTable = False Then
                         If PrintOrderWithOutTDSLanguage = 1 Then
-                            Report.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamOrderHash") & "'")
+                            Report.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamOrderHash"))
                         Else
                             Report.SetParameterValue("ShortNameOfTheNumbering", ": رقم الطلب")
                         End If
                     Else
                         If PrintOrderWithOutTDSLanguage = 1 Then
-                            Report.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamTableHash") & "'")
+                            Report.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamTableHash"))
                         Else
                             Report.SetParameterValue("ShortNameOfTheNumbering", ": رقم الطاولة")
                         End If
@@ -223,15 +223,15 @@ Partial Public Class PrintCrystalReport
                 If PrintOrderWithOutTDSLanguage = 1 Then
 
                     If dt.Rows(0).Item("Order_Type_No") = OrderType.Delivery Then
-                        Report.SetParameterValue("OrderType", "'" & ChangeReports("ParamDelivery") & "'")
+                        Report.SetParameterValue("OrderType", ChangeReports("ParamDelivery"))
                     ElseIf dt.Rows(0).Item("Order_Type_No") = OrderType.Table Then
-                        Report.SetParameterValue("OrderType", "'" & ChangeReports("ParamTable") & "'")
+                        Report.SetParameterValue("OrderType", ChangeReports("ParamTable"))
                     ElseIf dt.Rows(0).Item("Order_Type_No") = OrderType.TakeAway Then
-                        Report.SetParameterValue("OrderType", "'" & ChangeReports("ParamTakeAway") & "'")
+                        Report.SetParameterValue("OrderType", ChangeReports("ParamTakeAway"))
                     ElseIf dt.Rows(0).Item("Order_Type_No") = OrderType.Order Then
-                        Report.SetParameterValue("OrderType", "'" & ChangeReports("ParamOrder") & "'")
+                        Report.SetParameterValue("OrderType", ChangeReports("ParamOrder"))
                     Else
-                        Report.SetParameterValue("OrderType", "'" & ChangeReports("ParamPaidTable") & "'")
+                        Report.SetParameterValue("OrderType", ChangeReports("ParamPaidTable"))
                     End If
                 Else
                     If dt.Rows(0).Item("Order_Type_No") = OrderType.Delivery Then
@@ -288,15 +288,21 @@ Partial Public Class PrintCrystalReport
                     Next
                 End If
                 Report.PrintToPrinter(1, True, 1, 5)
+            Else
+                Report.PrintToPrinter(1, True, 1, 5)
             End If
 
 
-            ' Close and Dispose release the report engine's handles for this document. They are
-            ' reached only when no exception occurred earlier.
-            Report.Close()
-            Report.Dispose()
-            System.GC.Collect()
-            dt.Dispose()
+            Finally
+                ' Close and Dispose release the report engine's handles for this document. They are
+                ' reached whether or not an exception occurred earlier.
+                If Report IsNot Nothing Then
+                    Report.Close()
+                    Report.Dispose()
+                End If
+                System.GC.Collect()
+                If dt IsNot Nothing Then dt.Dispose()
+            End Try
         Catch ex As Exception
             ' Err.Description carries the text of the caught exception, so every failure above,
             ' including a missing row 0 or a bad counter file, ends here as a message box.
