@@ -210,17 +210,15 @@ Partial Public Class PrintCrystalReport
                                 POSDataAccess.PrintCrystalReportDataAcces.Get_LastInvoiceInformation(nOrderNumber, dtReport, PosNo, SubCategoryForInvoice.Rows([sub]).Item("Sub_Cat_Printer").ToString, "", -1, 0, r_CompID, r_BranchID)
                                 If dtReport.Rows.Count > 0 Then
                                     Dim rpt As New ReportDocument()
-                                    ' This path builds InvoiceCrystal/InvoiceCrystalArabic; every
-                                    ' other path here builds the AutoInvoice reports. Its English
-                                    ' labels include lblAddress and leave out lblCarType, and its
+                                    ' This path builds the AutoInvoice reports like the others. Its
                                     ' Arabic report gets no formula text.
-                                    Dim rptdoc As InvoiceCrystal = New InvoiceCrystal()
-                                    Dim rptdocArabic As InvoiceCrystalArabic = New InvoiceCrystalArabic()
+                                    Dim rptdoc As AutoInvoiceCrystal = New AutoInvoiceCrystal()
+                                    Dim rptdocArabic As AutoInvoiceCrystalArabic = New AutoInvoiceCrystalArabic()
 
                                     If SharedModule.PrintOrderWithTDSLanguage = 1 Then
                                         rptdoc.SetDataSource(dtReport)
                                         rpt = rptdoc
-                                        rpt.DataDefinition.FormulaFields("lblAddress").Text = "'" & ChangeReports("lblAddress") & "'"
+                                        rpt.DataDefinition.FormulaFields("lblCarType").Text = "'" & ChangeReports("lblCarType") & "'"
                                         rpt.DataDefinition.FormulaFields("lblallcopyrightsreserved").Text = "'" & ChangeReports("lblallcopyrightsreserved") & "'"
                                         rpt.DataDefinition.FormulaFields("lblCashier").Text = "'" & ChangeReports("lblCashier") & "'"
                                         rpt.DataDefinition.FormulaFields("lblDepartmentTotal").Text = "'" & ChangeReports("lblDepartmentTotal") & "'"
@@ -361,8 +359,8 @@ Partial Public Class PrintCrystalReport
 
                                     rpt.SetParameterValue("OrderNumber", ActualOrderNumberforTWR)
                                     ' In this branch Sub_Cat_Printer is empty for the current row,
-                                    ' so the PrinterName parameter receives an empty string.
-                                    rpt.SetParameterValue("PrinterName", SubCategoryForInvoice.Rows([sub]).Item("Sub_Cat_Printer").ToString)
+                                    ' so the PrinterName parameter receives the secondary printer.
+                                    rpt.SetParameterValue("PrinterName", SubCategoryForInvoice.Rows([sub]).Item("Secondary_Printer").ToString)
                                     rpt.SetParameterValue("CarInformation", CarInformation)
                                     If SharedModule.OrderNumberingMethod = 0 And nTableNumber <> -1 Then
                                         If SharedModule.PrintOrderWithTDSLanguage = 1 Then
@@ -431,11 +429,10 @@ Partial Public Class PrintCrystalReport
                                 End If
 
                             Else
-                                ' The comparison uses the previous row's Secondary_Printer even
-                                ' when that row went down the primary branch. A row is therefore
-                                ' skipped whenever the row before it carried the same secondary
-                                ' printer, even if that row printed on its primary printer.
-                                If SubCategoryForInvoice.Rows([sub]).Item("Secondary_Printer").ToString <> SubCategoryForInvoice.Rows([sub] - 1).Item("Secondary_Printer").ToString Then
+                                ' The comparison uses the previous row's Secondary_Printer. A row
+                                ' is skipped only when the row before it went down the secondary
+                                ' branch with the same secondary printer.
+                                If SubCategoryForInvoice.Rows([sub]).Item("Secondary_Printer").ToString <> SubCategoryForInvoice.Rows([sub] - 1).Item("Secondary_Printer").ToString OrElse SubCategoryForInvoice.Rows([sub] - 1).Item("Sub_Cat_Printer").ToString <> "" Then
                                     ' The secondary printer is passed with an empty primary name,
                                     ' so the rows fetched are those routed to that secondary
                                     ' printer.
@@ -473,8 +470,8 @@ Partial Public Class PrintCrystalReport
 
                                         rpt.SetParameterValue("OrderNumber", ActualOrderNumberforTWR)
                                         ' As in the first-row case, Sub_Cat_Printer is empty here,
-                                        ' so PrinterName receives an empty string.
-                                        rpt.SetParameterValue("PrinterName", SubCategoryForInvoice.Rows([sub]).Item("Sub_Cat_Printer").ToString)
+                                        ' so PrinterName receives the secondary printer.
+                                        rpt.SetParameterValue("PrinterName", SubCategoryForInvoice.Rows([sub]).Item("Secondary_Printer").ToString)
                                         rpt.SetParameterValue("CarInformation", CarInformation)
                                         If SharedModule.OrderNumberingMethod = 0 And nTableNumber <> -1 Then
                                             If SharedModule.PrintOrderWithTDSLanguage = 1 Then
