@@ -118,9 +118,9 @@ Partial Public Class PrintCrystalReport
       End If
     End If
 
-    ' If both flags are "T", the A4 report replaces the A10 one set up above, yet the ElseIf
-    ' further down still sends it to the A10 printer.
-    If Print(9).ToString() = "T" Then
+    ' If both flags are "T", the A10 report set up above is kept, matching the A10 printer chosen
+    ' further down.
+    If Print(9).ToString() = "T" AndAlso Print(8).ToString() <> "T" Then
       If LanguageOfReportInSalesReportPage = 1 Then
         If BarcodeLength > 9 Then
           ReportINCRYStalA416.SetDataSource(dtReportData)
@@ -239,10 +239,10 @@ Partial Public Class PrintCrystalReport
       cryRpt.DataDefinition.FormulaFields("lblallcopyrightsreserved").Text = "'" & ChangeReports("lblallcopyrightsreserved") & "'"
     End If
 
-    ' -1 means all cashiers. For one cashier the name comes from the first data row, so the result
-    ' must not be empty.
+    ' -1 means all cashiers. For one cashier the name comes from the first data row, and is left
+    ' blank when there are no rows.
     If CasherID <> -1 Then
-      cryRpt.SetParameterValue("Cashier", "'" & ChangeReports("lblCashier") & "'" & dtReportData.Rows(0)("User_Full_Name"))
+      cryRpt.SetParameterValue("Cashier", "'" & ChangeReports("lblCashier") & "'" & If(dtReportData.Rows.Count > 0, dtReportData.Rows(0)("User_Full_Name"), ""))
     Else
       cryRpt.SetParameterValue("Cashier", "'" & ChangeReports("lblCashierAllUser") & "'")
     End If
