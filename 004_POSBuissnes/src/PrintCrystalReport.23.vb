@@ -82,7 +82,7 @@ Partial Public Class PrintCrystalReport
         Dim dt3 As DataTable = SalesReportMakerDataAcces.CountOfDeliveryOrder(StartDate, EndDate, -1, PointNumber, StartTime, EndTime, r_CompID, r_BranchID)
 
         ObjDoc.SetParameterValue("DeliveryValue", DeliveryValueInGeneral)
-        ObjDoc.SetParameterValue("DeliveryCount", dt3)
+        ObjDoc.SetParameterValue("DeliveryCount", If(dt3.Rows.Count > 0, dt3.Rows(0).Item(0), 0))
 
         Return ObjDoc
     End Function
