@@ -69,7 +69,7 @@ Partial Public Class PrintCrystalReport
             rd.SetParameterValue("PointNumber", PointNumber)
         Else
             If LanguageOfReportInSalesReportPage = 1 Then
-                rd.SetParameterValue("PointNumber", "'" & ChangeReports("lblPointNumber") & "'")
+                rd.SetParameterValue("PointNumber", ChangeReports("lblPointNumber"))
             Else
                 rd.SetParameterValue("PointNumber", "جميع نقاط البيع")
 
@@ -96,9 +96,8 @@ Partial Public Class PrintCrystalReport
             Catch ex1 As Exception
             End Try
         End Try
-        ' Prints one collated copy of pages 1 to 5 only, so a report longer than five pages is cut
-        ' off on paper.
-        rd.PrintToPrinter(1, True, 1, 5)
+        ' Prints one collated copy of every page of the report.
+        rd.PrintToPrinter(1, True, 0, 0)
         Return rd
 
     End Function
@@ -233,11 +232,11 @@ Partial Public Class PrintCrystalReport
         rd.SetParameterValue("Reminder", Reminder)
         Try
             ' The voucher's first choice is PrintInvoicePrinterName. The fallback search below
-            ' matches on PrinterNameOfReportInSalesReportPage.
+            ' matches on the same name.
             rd.PrintOptions.PrinterName = PrintInvoicePrinterName
         Catch ex As Exception
             Try
-                Dim searchPrinters As New ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & Replace(Replace(PrinterNameOfReportInSalesReportPage, "\", "\\"), "'", "\'") & "%'")
+                Dim searchPrinters As New ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & Replace(Replace(PrintInvoicePrinterName, "\", "\\"), "'", "\'") & "%'")
                 Dim slocal As ManagementObjectCollection = searchPrinters.Get()
 
                 For Each oneprinter As ManagementObject In slocal
