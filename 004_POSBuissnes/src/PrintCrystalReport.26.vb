@@ -70,7 +70,7 @@ Partial Public Class PrintCrystalReport
             Try
                 ' Backslashes and single quotes are escaped so the name fits inside the quoted WQL
                 ' literal. The % on both sides matches any printer whose name contains it.
-                Dim Search As New System.Management.ManagementObjectSearcher("Select * from Win32_Printer where name like '%" + Replace(Replace(PrinterNameOfReportInSalesReportPage, "\", "\\"), "'", "\'") + "%'")
+                Dim Search As New System.Management.ManagementObjectSearcher("Select * from Win32_Printer where name like '%" + Replace(Replace(A4PrinterName, "\", "\\"), "'", "\'") + "%'")
                 Dim Col As System.Management.ManagementObjectCollection = Search.Get
                 ' Each match overwrites the last, so the final printer returned wins. If nothing
                 ' matches, the printer is left unchanged. Search errors are ignored and printing
