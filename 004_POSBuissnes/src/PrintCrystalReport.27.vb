@@ -20,8 +20,8 @@ Partial Public Class PrintCrystalReport
             r.SetDataSource(dt)
             ' A time of ":" is treated as no time, leaving only the date; any other time is
             ' appended after a space.
-            r.DataDefinition.FormulaFields("FromDate").Text = "'" & FromDate & IIf(StarTime = ":", "", " " & StarTime) & ""
-            r.DataDefinition.FormulaFields("ToDate").Text = "'" & ToDate & IIf(EndTime = ":", "", " " & EndTime) & ""
+            r.DataDefinition.FormulaFields("FromDate").Text = "'" & FromDate & IIf(StarTime = ":", "", " " & StarTime) & "'"
+            r.DataDefinition.FormulaFields("ToDate").Text = "'" & ToDate & IIf(EndTime = ":", "", " " & EndTime) & "'"
             x = r
             ' Each label is wrapped in single quotes so Crystal reads it as a string literal. Only
             ' language 1 gets its labels from ChangeReports; the other report keeps the labels it
@@ -41,8 +41,8 @@ Partial Public Class PrintCrystalReport
             x.DataDefinition.FormulaFields("lblNet").Text = "'" & ChangeReports("lblNet") & "'"
         Else
             r1.SetDataSource(dt)
-            r1.DataDefinition.FormulaFields("FromDate").Text = "'" & FromDate & IIf(StarTime = ":", "", " " & StarTime) & ""
-            r1.DataDefinition.FormulaFields("ToDate").Text = "'" & ToDate & IIf(EndTime = ":", "", " " & EndTime) & ""
+            r1.DataDefinition.FormulaFields("FromDate").Text = "'" & FromDate & IIf(StarTime = ":", "", " " & StarTime) & "'"
+            r1.DataDefinition.FormulaFields("ToDate").Text = "'" & ToDate & IIf(EndTime = ":", "", " " & EndTime) & "'"
             x = r1
         End If
 
@@ -199,6 +199,7 @@ Partial Public Class PrintCrystalReport
             End If
 
         Next
+        r.SetDataSource(dt.Tables(0))
 
         Try
             x.PrintOptions.PrinterName = PrinterNameOfReportInSalesReportPage
@@ -346,6 +347,7 @@ Partial Public Class PrintCrystalReport
             End If
 
         Next
+        r.SetDataSource(dt)
 
 
         Try
