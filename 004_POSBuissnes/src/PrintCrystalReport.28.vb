@@ -38,13 +38,15 @@ Partial Public Class PrintCrystalReport
 
                 ' Backslashes and single quotes are escaped so the name can sit inside the WQL
                 ' LIKE pattern.
-                Dim printerQuery = New ManagementObjectSearcher("Select * from Win32_Printer where name like '%" + Replace(Replace(PrinterNameOfReportInSalesReportPage, "\", "\\"), "'", "\'") + "%'")
-                Dim printers = printerQuery.Get()
+                Using printerQuery As New ManagementObjectSearcher("Select * from Win32_Printer where name like '%" + Replace(Replace(PrinterNameOfReportInSalesReportPage, "\", "\\"), "'", "\'") + "%'")
+                Using printers As ManagementObjectCollection = printerQuery.Get()
                 ' Every match overwrites the previous one, so the last printer found is used. With
                 ' no match, the printer setting is left unchanged.
                 For Each printer As ManagementObject In printers
                     ReportSelection.PrintOptions.PrinterName = printer("name")
                 Next
+                End Using
+                End Using
             Catch ex1 As Exception
 
             End Try
@@ -91,11 +93,13 @@ Partial Public Class PrintCrystalReport
         Catch ex As Exception
             Try
 
-                Dim printerQuery = New ManagementObjectSearcher("Select * from Win32_Printer where name like '%" + Replace(Replace(PrinterNameOfReportInSalesReportPage, "\", "\\"), "'", "\'") + "%'")
-                Dim printers = printerQuery.Get()
+                Using printerQuery As New ManagementObjectSearcher("Select * from Win32_Printer where name like '%" + Replace(Replace(PrinterNameOfReportInSalesReportPage, "\", "\\"), "'", "\'") + "%'")
+                Using printers As ManagementObjectCollection = printerQuery.Get()
                 For Each printer As ManagementObject In printers
                     ReportSelection.PrintOptions.PrinterName = printer("name")
                 Next
+                End Using
+                End Using
             Catch ex1 As Exception
 
             End Try
