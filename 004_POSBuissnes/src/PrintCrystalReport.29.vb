@@ -49,6 +49,7 @@ Partial Public Class PrintCrystalReport
             ' carries the same order number.
             Dim MaxId As Integer = Invoice.GetMaxOrderNo(HoldNumber)
             For J As Integer = 0 To DtInformation_Slave1Delete.Rows.Count - 1
+                C = False
                 For I As Integer = 0 To dtInformation.Rows.Count - 1
                     ' Lines are matched by name, ItemName against Product_Desc, not by barcode or
                     ' id, so two lines with the same name both match. A line whose Quantity is 0
@@ -260,6 +261,7 @@ Partial Public Class PrintCrystalReport
                             Try
                                 report1.PrintOptions.PrinterName = dtGetAllPrintersInstalledOnComputer.Rows(l)("PrinterNameTex")
                             Catch ex As Exception
+                                Dim Found As Boolean = False
                                 Try
                                     Dim sq As String = dtGetAllPrintersInstalledOnComputer.Rows(l)("PrinterNameTex")
                                     Dim query As New ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & sq & "%'")
@@ -267,21 +269,24 @@ Partial Public Class PrintCrystalReport
                                     Dim printer As ManagementObject
                                     For Each printer In col
                                         report1.PrintOptions.PrinterName = printer("name")
+                                        Found = True
                                     Next printer
                                 Catch exp As Exception
                                 End Try
-                                ' This second lookup runs whenever the first assignment threw. If
-                                ' PrintInvoicePrinterNameWithOutTDS matches any printer, it
-                                ' replaces whatever the item-printer lookup found.
-                                Try
-                                    Dim query As New ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & PrintInvoicePrinterNameWithOutTDS & "%'")
-                                    Dim col As ManagementObjectCollection = query.Get()
-                                    Dim printer As ManagementObject
-                                    For Each printer In col
-                                        report1.PrintOptions.PrinterName = printer("name")
-                                    Next printer
-                                Catch exp2 As Exception
-                                End Try
+                                ' This second lookup runs only when the item-printer lookup found
+                                ' no printer. If PrintInvoicePrinterNameWithOutTDS matches any
+                                ' printer, that printer is used.
+                                If Not Found Then
+                                    Try
+                                        Dim query As New ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & PrintInvoicePrinterNameWithOutTDS & "%'")
+                                        Dim col As ManagementObjectCollection = query.Get()
+                                        Dim printer As ManagementObject
+                                        For Each printer In col
+                                            report1.PrintOptions.PrinterName = printer("name")
+                                        Next printer
+                                    Catch exp2 As Exception
+                                    End Try
+                                End If
 
 
                             End Try
@@ -380,10 +385,11 @@ Partial Public Class PrintCrystalReport
                         End Try
 
                     End Try
-                    ' Unlike the new-items ticket, the removal ticket sets no CaptionType here.
+                    ' As on the new-items ticket, the removal ticket sets CaptionType here.
                     If TypeOfSystemIsRestaurant = WithOutTimeCounter Then
                         report.SetParameterValue("HoldNumber", Hold_Table_DataAcces.GetHoldName(HoldNumber))
                         report.SetParameterValue("CustomerName", CustomerName)
+                        report.SetParameterValue("CaptionType", LetterInTheHoldBuissnes)
 
                     Else
                         report.SetParameterValue("HoldNumber", Hold_Table_DataAcces.GetHoldName(_R_TableNumber)) 'i made data in _R_TableNumber
@@ -555,6 +561,7 @@ Partial Public Class PrintCrystalReport
                     If TypeOfSystemIsRestaurant = WithOutTimeCounter Then
                         report.SetParameterValue("HoldNumber", Hold_Table_DataAcces.GetHoldName(HoldNumber))
                         report.SetParameterValue("CustomerName", CustomerName)
+                        report.SetParameterValue("CaptionType", LetterInTheHoldBuissnes)
                     Else
                         report.SetParameterValue("HoldNumber", Hold_Table_DataAcces.GetHoldName(_R_TableNumber))
                         report.SetParameterValue("CustomerName", _R_CustomerName)
@@ -583,11 +590,11 @@ Partial Public Class PrintCrystalReport
                                     ObjpocReportEnglish_Slave2.SetDataSource(dtGet_ItemOfHoldOrderAddByPrinterName)
                                     report_Slave2 = ObjpocReportEnglish_Slave2
                                     '*********************Arabic  language*******************************************
-                                    report.DataDefinition.FormulaFields("lblThash").Text = "'" & ChangeReports("lblThash") & "'"
-                                    report.DataDefinition.FormulaFields("lblRequestTime").Text = "'" & ChangeReports("lblRequestTime") & "'"
-                                    report.DataDefinition.FormulaFields("lblDescr").Text = "'" & ChangeReports("lblDescr") & "'"
-                                    report.DataDefinition.FormulaFields("lblQty").Text = "'" & ChangeReports("lblQty") & "'"
-                                    report.DataDefinition.FormulaFields("lblallcopyrightsreserved").Text = "'" & ChangeReports("lblallcopyrightsreserved") & "'"
+                                    report_Slave2.DataDefinition.FormulaFields("lblThash").Text = "'" & ChangeReports("lblThash") & "'"
+                                    report_Slave2.DataDefinition.FormulaFields("lblRequestTime").Text = "'" & ChangeReports("lblRequestTime") & "'"
+                                    report_Slave2.DataDefinition.FormulaFields("lblDescr").Text = "'" & ChangeReports("lblDescr") & "'"
+                                    report_Slave2.DataDefinition.FormulaFields("lblQty").Text = "'" & ChangeReports("lblQty") & "'"
+                                    report_Slave2.DataDefinition.FormulaFields("lblallcopyrightsreserved").Text = "'" & ChangeReports("lblallcopyrightsreserved") & "'"
                                 Else
                                     ObjpocReportArabic_Slave2.SetDataSource(dtGet_ItemOfHoldOrderAddByPrinterName)
                                     report_Slave2 = ObjpocReportArabic_Slave2
@@ -595,13 +602,13 @@ Partial Public Class PrintCrystalReport
                                 End If
                             Else
                                 ObjpocReportEnglish_CustomerName_Slave2.SetDataSource(dtGet_ItemOfHoldOrderAddByPrinterName)
-                                report = ObjpocReportEnglish_CustomerName_Slave2
+                                report_Slave2 = ObjpocReportEnglish_CustomerName_Slave2
                                 '*********************Arabic  language*******************************************
 
-                                report.DataDefinition.FormulaFields("lblRequestTime").Text = "'" & ChangeReports("lblRequestTime") & "'"
-                                report.DataDefinition.FormulaFields("lblDescr").Text = "'" & ChangeReports("lblDescr") & "'"
-                                report.DataDefinition.FormulaFields("lblQty").Text = "'" & ChangeReports("lblQty") & "'"
-                                report.DataDefinition.FormulaFields("lblallcopyrightsreserved").Text = "'" & ChangeReports("lblallcopyrightsreserved") & "'"
+                                report_Slave2.DataDefinition.FormulaFields("lblRequestTime").Text = "'" & ChangeReports("lblRequestTime") & "'"
+                                report_Slave2.DataDefinition.FormulaFields("lblDescr").Text = "'" & ChangeReports("lblDescr") & "'"
+                                report_Slave2.DataDefinition.FormulaFields("lblQty").Text = "'" & ChangeReports("lblQty") & "'"
+                                report_Slave2.DataDefinition.FormulaFields("lblallcopyrightsreserved").Text = "'" & ChangeReports("lblallcopyrightsreserved") & "'"
                             End If
                             If PrintHoldLanguage = 1 Then
                                 report_Slave2.SetParameterValue("StatusOfHold", "'" & ChangeReports("ParamStatusOfHoldAdd") & "'")
@@ -611,7 +618,7 @@ Partial Public Class PrintCrystalReport
                                 report_Slave2.SetParameterValue("StatusOfHold", "&&& اضافة الى الطلب &&&")
                                 report_Slave2.SetParameterValue("Cancel", " ")
                             End If
-                            report.SetParameterValue("CarInformation", CarInformation)
+                            report_Slave2.SetParameterValue("CarInformation", CarInformation)
                             Try
                                 ' PrintHoldPrinterName is tried first. The item's own printer
                                 ' assigned at 545 replaces it whenever that assignment succeeds.
@@ -650,7 +657,7 @@ Partial Public Class PrintCrystalReport
                                     Dim col As ManagementObjectCollection = query.Get()
                                     Dim printer As ManagementObject
                                     For Each printer In col
-                                        report.PrintOptions.PrinterName = printer("name")
+                                        report_Slave2.PrintOptions.PrinterName = printer("name")
                                     Next printer
                                 Catch exp As Exception
 
