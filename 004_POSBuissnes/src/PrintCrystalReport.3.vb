@@ -171,7 +171,7 @@ Partial Public Class PrintCrystalReport
 
                     ' With limit 50, a file holding 49 gives order 50. A file holding 50 gives
                     ' order 1.
-                    If CInt(line) = CInt(settings(199)) Then
+                    If CInt(line) >= CInt(settings(199)) Then
                         System.IO.File.Delete(Directory.GetCurrentDirectory() & "\InvoiceCount.txt")
                         ' Create a file to write to. 
                         Using sw As StreamWriter = System.IO.File.CreateText(sFilePath)
@@ -273,15 +273,15 @@ Partial Public Class PrintCrystalReport
             If Not table.Rows(0)("Order_Type_No") = OrderType.Delivery Then
                 If PrintOrderWithOutTDSLanguage = 1 Then
                     If table.Rows(0)("Order_Type_No") = OrderType.Delivery Then
-                        myreport.SetParameterValue("OrderType", "'" & ChangeReports("ParamDelivery") & "'")
+                        myreport.SetParameterValue("OrderType", ChangeReports("ParamDelivery"))
                     ElseIf table.Rows(0)("Order_Type_No") = OrderType.Table Then
-                        myreport.SetParameterValue("OrderType", "'" & ChangeReports("ParamTable") & "'")
+                        myreport.SetParameterValue("OrderType", ChangeReports("ParamTable"))
                     ElseIf table.Rows(0)("Order_Type_No") = OrderType.TakeAway Then
-                        myreport.SetParameterValue("OrderType", "'" & ChangeReports("ParamTakeAway") & "'")
+                        myreport.SetParameterValue("OrderType", ChangeReports("ParamTakeAway"))
                     ElseIf table.Rows(0)("Order_Type_No") = OrderType.Order Then
-                        myreport.SetParameterValue("OrderType", "'" & ChangeReports("ParamOrder") & "'")
+                        myreport.SetParameterValue("OrderType", ChangeReports("ParamOrder"))
                     Else
-                        myreport.SetParameterValue("OrderType", "'" & ChangeReports("ParamPaidTable") & "'")
+                        myreport.SetParameterValue("OrderType", ChangeReports("ParamPaidTable"))
                     End If
                 Else
                     If table.Rows(0)("Order_Type_No") = OrderType.Delivery Then
