@@ -25,11 +25,14 @@ Partial Public Class PrintCrystalReport
             MsgBox("الطابعة غير معرفة", MsgBoxStyle.Critical, "طباعة الباركود")
         End Try
         ' One copy, collated, page 1 only.
-        report.PrintToPrinter(1, True, 1, 1)
-        report.Close()
+        Try
+            report.PrintToPrinter(1, True, 1, 1)
+        Finally
+            report.Close()
 
-        GC.Collect()
-        report.Dispose()
+            GC.Collect()
+            report.Dispose()
+        End Try
     End Sub
     Public Shared Function SP_prodectWithSuppler(ByVal Main As Integer, ByVal Sub1 As Integer)
         Dim dt1 As New DataTable
@@ -88,11 +91,14 @@ Partial Public Class PrintCrystalReport
             End Try
         End Try
         ' NOC copies, collated, pages 1 through 5.
-        report.PrintToPrinter(NOC, True, 1, 5)
-        report.Close()
+        Try
+            report.PrintToPrinter(NOC, True, 1, 5)
+        Finally
+            report.Close()
 
-        GC.Collect()
-        report.Dispose()
+            GC.Collect()
+            report.Dispose()
+        End Try
     End Sub
     Public Shared Function PrintTransMasterAndDetails(ByVal MasterID As Integer, ByVal FromStore As Integer, ByVal ToStore As Integer, ByVal A4 As Boolean)
         Dim dt1 As New DataTable
