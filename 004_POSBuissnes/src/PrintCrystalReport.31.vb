@@ -253,18 +253,21 @@ Partial Public Class PrintCrystalReport
                                     Catch ex22 As Exception
                                     End Try
                                 End Try
-                                If (nOrderedPrintersDt.Rows(0)("Order_Type_No") = SharedModule.OrderType.Delivery) Then
-                                    ' Delivery tickets print NumberOfPtintDeliveryInvoice collated
-                                    ' copies and all others print one. Only pages 1 to 5 are sent,
-                                    ' so a longer ticket stops after page 5.
-                                    PrintInv.PrintToPrinter(SharedModule.NumberOfPtintDeliveryInvoice, True, 1, 5)
-                                Else
-                                    PrintInv.PrintToPrinter(1, True, 1, 5)
-                                End If
-                                ' The report is closed and disposed after each ticket, because a
-                                ' new one is created per group. GC.Collect reclaims it at once.
-                                PrintInv.Close()
-                                PrintInv.Dispose()
+                                Try
+                                    If (nOrderedPrintersDt.Rows(0)("Order_Type_No") = SharedModule.OrderType.Delivery) Then
+                                        ' Delivery tickets print NumberOfPtintDeliveryInvoice collated
+                                        ' copies and all others print one. Only pages 1 to 5 are sent,
+                                        ' so a longer ticket stops after page 5.
+                                        PrintInv.PrintToPrinter(SharedModule.NumberOfPtintDeliveryInvoice, True, 1, 5)
+                                    Else
+                                        PrintInv.PrintToPrinter(1, True, 1, 5)
+                                    End If
+                                Finally
+                                    ' The report is closed and disposed after each ticket, because a
+                                    ' new one is created per group. GC.Collect reclaims it at once.
+                                    PrintInv.Close()
+                                    PrintInv.Dispose()
+                                End Try
                                 GC.Collect()
                                 nOrderedPrintersDt.Dispose()
                             End If
@@ -479,11 +482,11 @@ Partial Public Class PrintCrystalReport
                                             UpdatedValue = objReader3.ReadLine()
                                             objReader3.Close()
 
-                                            ' This path wraps only when the stored value exceeds
-                                            ' the cap, and it has no advance step. With cap 50 and
-                                            ' 50 in the file, the ticket shows 50 and the file
-                                            ' keeps 50.
-                                            If CInt(UpdatedValue) > CInt(Setting(199)) Then
+                                            ' At or above the cap the counter wraps to 1, and below
+                                            ' it the counter advances as in the first group. With
+                                            ' cap 50 and 50 in the file, the ticket shows 1 and the
+                                            ' file holds 1.
+                                            If CInt(UpdatedValue) >= CInt(Setting(199)) Then
                                                 System.IO.File.Delete(IO.Directory.GetCurrentDirectory & "\InvoiceCount.txt")
 
                                                 Using sw As IO.StreamWriter = IO.File.CreateText(file)
@@ -509,12 +512,25 @@ Partial Public Class PrintCrystalReport
 
                                                 nCurrentOrderNumber = UpdatedValue
                                             End If
+                                            If CBool(Setting(0)) Or CBool(Setting(24)) Or CBool(Setting(157)) Then
+
+                                                If UpdatedValue < CInt(Setting(199)) Then
+
+                                                    UpdatedValue = UpdatedValue + 1
+                                                    IO.File.Delete(IO.Directory.GetCurrentDirectory & "\InvoiceCount.txt")
+                                                    Using sw As IO.StreamWriter = IO.File.CreateText(file)
+                                                        sw.WriteLine(UpdatedValue)
+                                                    End Using
+
+                                                    nCurrentOrderNumber = UpdatedValue
+                                                End If
+                                            End If
                                         End If
                                     End If
                                 End If
 
                                 PrintInv.SetParameterValue("OrderNumber", nCurrentOrderNumber)
-                                PrintInv.SetParameterValue("PrinterName", dtAll_SubCategory.Rows(i)("Sub_Cat_Printer").ToString())
+                                PrintInv.SetParameterValue("PrinterName", dtAll_SubCategory.Rows(i)("Secondary_Printer").ToString())
                                 If SharedModule.OrderNumberingMethod = 0 And nTableNumber <> -1 Then
                                     If SharedModule.PrintOrderWithTDSLanguage = 1 Then
                                         PrintInv.SetParameterValue("ShortNameOfTheNumbering", "Table #:")
@@ -591,9 +607,9 @@ Partial Public Class PrintCrystalReport
                             End If
 
                         Else
-                            ' The comparison is with the previous row's Secondary_Printer, even
-                            ' when that row went through its category printer.
-                            If dtAll_SubCategory.Rows(i)("Secondary_Printer").ToString <> dtAll_SubCategory.Rows(i - 1)("Secondary_Printer").ToString Then
+                            ' The comparison is with the previous row's Secondary_Printer, unless
+                            ' that row went through its category printer.
+                            If dtAll_SubCategory.Rows(i - 1)("Sub_Cat_Printer").ToString() <> "" OrElse dtAll_SubCategory.Rows(i)("Secondary_Printer").ToString <> dtAll_SubCategory.Rows(i - 1)("Secondary_Printer").ToString Then
                                 PrintCrystalReportDataAcces.Get_LastInvoiceInformation(nInvoiceNo, nOrderedPrintersDt, PosNo, "", dtAll_SubCategory.Rows(i)("Secondary_Printer").ToString(), -1, 0, r_CompID, r_BranchID)
 
                                 If nOrderedPrintersDt.Rows.Count > 0 Then
@@ -759,8 +775,9 @@ Partial Public Class PrintCrystalReport
                         Else
                             PrintInv_.Load("Rpt\DeliveryCrystalWithOutTDSArabic.rpt", CrystalDecisions.Shared.OpenReportMethod.OpenReportByDefault)
                         End If
+                    Else
+                        PrintInv_.Load("Rpt\InvoiceCrystalArabic.rpt", CrystalDecisions.Shared.OpenReportMethod.OpenReportByDefault)
                     End If
-                    PrintInv_.Load("Rpt\InvoiceCrystalArabic.rpt", CrystalDecisions.Shared.OpenReportMethod.OpenReportByDefault)
 
                 End If
                 Try
