@@ -52,8 +52,9 @@ Partial Public Class PrintCrystalReport
             ' Deleted items are matched to current lines by comparing ItemName with Product_Desc
             ' as text, not by ID.
             For t As Integer = 0 To dtDeleteItemDetailToKitchenPrinter.Rows.Count - 1
+                bln1AddNewItems = False
                 For y As Integer = 0 To dtInformation.Rows.Count - 1
-                    If dtInformation.Rows(y).Item("ItemName") = dtDeleteItemDetailToKitchenPrinter.Rows(t).Item("Product_Desc") Or dtInformation.Rows(y).Item("Quantity") = 0 Then
+                    If dtInformation.Rows(y).Item("ItemName") = dtDeleteItemDetailToKitchenPrinter.Rows(t).Item("Product_Desc") Then
                         InvoiceDataAcces.AddNewTempSlaveTable(dtInformation.Rows(y).Item("SalePrice"), HoldNumber, dtInformation.Rows(y).Item("Barcode"), dtInformation.Rows(y).Item("ItemName"), dtInformation.Rows(y).Item("G_ID"), dtInformation.Rows(y).Item("Unit_No"), dtInformation.Rows(y).Item("Quantity"), dtInformation.Rows(y).Item("Services"), dtInformation.Rows(y).Item("P_Cost"), dtInformation.Rows(y).Item("Discount"), dtInformation.Rows(y).Item("Tax"), True, dtInformation.Rows(y).Item("Price_Type"), dtInformation.Rows(y).Item("P_ID"), dtInformation.Rows(y).Item("NumberOfPrint"), dtInformation.Rows(y).Item("OldHoldNumber"), dtInformation.Rows(y).Item("QtyInHold"), y, dtInformation.Rows(y).Item("isFamilyCombo"), CustomerName, False, int32OrderNoTemp, 3)
                         bln1AddNewItems = True
                     End If
@@ -92,9 +93,9 @@ Partial Public Class PrintCrystalReport
         ' and add tickets in turn and is closed only at the end.
         Dim rptInvoice As New CrystalDecisions.CrystalReports.Engine.ReportDocument
 
-
+        Try
         ' With PrintHold other than 1, the temp tables above are still written, but nothing prints
-        ' and nothing is disposed here.
+        ' and only the report object is disposed.
         If PrintHold = 1 Then
 
             If dtNewItemDetailToKitchenPrinter.Rows.Count > 0 Then
@@ -235,22 +236,27 @@ Partial Public Class PrintCrystalReport
                                 rptInvoice_1.PrintOptions.PrinterName = dtPrinters.Rows(int32).Item("PrinterNameTex")
 
                             Catch ex As Exception
+                                Dim Found As Boolean = False
                                 Try
                                     Dim strPrinterName As String = dtPrinters.Rows(int32).Item("PrinterNameTex")
                                     Dim ps2 As New Management.ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & Replace(Replace(strPrinterName, "\", "\\"), "'", "\'") & "%'")
                                     For Each p As Management.ManagementObject In ps2.Get
                                         rptInvoice_1.PrintOptions.PrinterName = p("name")
+                                        Found = True
                                     Next
                                 Catch ex2 As Exception
                                 End Try
 
-                                Try
-                                    Dim ps1 As New Management.ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & Replace(Replace(PrintInvoicePrinterNameWithOutTDS, "\", "\\"), "'", "\'") & "%'")
-                                    For Each p As Management.ManagementObject In ps1.Get
-                                        rptInvoice.PrintOptions.PrinterName = p("name")
-                                    Next
-                                Catch ex2 As Exception
-                                End Try
+                                ' The invoice printer is searched only when no kitchen printer was found.
+                                If Not Found Then
+                                    Try
+                                        Dim ps1 As New Management.ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & Replace(Replace(PrintInvoicePrinterNameWithOutTDS, "\", "\\"), "'", "\'") & "%'")
+                                        For Each p As Management.ManagementObject In ps1.Get
+                                            rptInvoice_1.PrintOptions.PrinterName = p("name")
+                                        Next
+                                    Catch ex2 As Exception
+                                    End Try
+                                End If
                             End Try
 
                             ' Each printer's report is printed, closed and disposed before the
@@ -547,7 +553,7 @@ Partial Public Class PrintCrystalReport
             End If
 
 
-            ' Cleanup runs only inside PrintHold = 1. rptInvoice is closed even when no
+            ' This cleanup runs only inside PrintHold = 1. rptInvoice is closed even when no
             ' single-printer ticket loaded it.
             rptInvoice.Close()
             rptInvoice.Dispose()
@@ -556,6 +562,9 @@ Partial Public Class PrintCrystalReport
             dtDeleteItemDetailToKitchenPrinter.Dispose()
             dtAddItemDetailToKitchenPrinter.Dispose()
         End If
+        Finally
+            rptInvoice.Dispose()
+        End Try
 
     End Sub
 End Class
