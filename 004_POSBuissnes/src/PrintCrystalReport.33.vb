@@ -50,6 +50,7 @@ Partial Public Class PrintCrystalReport
             ' gets the same order number.
             Dim MaxOrderNo As Integer = Invoice.GetMaxOrderNo(HoldNumber)
             For i As Integer = 0 To dtDeleteItem.Rows.Count - 1
+                IsAddAndDelete = False
                 For k As Integer = 0 To dtInformation.Rows.Count - 1
                     ' Items are matched by name, so two grid lines with the same name both match.
                     ' A grid row with Quantity 0 matches every deleted item and is written once
@@ -242,7 +243,7 @@ Partial Public Class PrintCrystalReport
                                     Dim coll As ManagementObjectCollection = searcher1.Get()
 
                                     For Each printer As ManagementObject In coll
-                                        report.PrintOptions.PrinterName = printer("name")
+                                        reportHold.PrintOptions.PrinterName = printer("name")
                                     Next
                                 Catch
                                 End Try
@@ -388,7 +389,7 @@ Partial Public Class PrintCrystalReport
                                     Dim coll As ManagementObjectCollection = searcher1.Get()
 
                                     For Each printer As ManagementObject In coll
-                                        report.PrintOptions.PrinterName = printer("name")
+                                        reportHold.PrintOptions.PrinterName = printer("name")
                                     Next
                                 Catch
                                 End Try
@@ -536,7 +537,7 @@ Partial Public Class PrintCrystalReport
                                     Dim coll As ManagementObjectCollection = searcher1.Get()
 
                                     For Each printer As ManagementObject In coll
-                                        report.PrintOptions.PrinterName = printer("name")
+                                        reportHold.PrintOptions.PrinterName = printer("name")
                                     Next
                                 Catch
                                 End Try
