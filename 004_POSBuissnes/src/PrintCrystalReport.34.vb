@@ -63,9 +63,10 @@ Partial Public Class PrintCrystalReport
                 For i As Integer = 0 To dtInformation.Rows.Count - 1
                     ' Rows match the deleted item by display name, not by barcode or ID, so every
                     ' line with the same name is logged. Any row with Quantity 0 matches every
-                    ' deleted item, so with two deleted items it is logged twice. Or evaluates
+                    ' deleted item, but it is logged only with the first one. Or evaluates
                     ' both sides, so a null in either column is still compared.
                     If dtInformation.Rows(i)("ItemName") = MaintenanceDelete.Rows(J)("Product_Desc") Or dtInformation.Rows(i)("Quantity") = 0 Then
+                        If J = 0 Or dtInformation.Rows(i)("Quantity") <> 0 Then
                         POSDataAccess.InvoiceDataAcces.AddNewTempSlaveWaterTable(dtInformation.Rows(i)("SalePrice"), HoldNumber, dtInformation.Rows(i)("Barcode"), dtInformation.Rows(i)("ItemName"),
                                                                                      dtInformation.Rows(i)("G_ID"), dtInformation.Rows(i)("Unit_No"),
                                                                                      dtInformation.Rows(i)("Quantity"), dtInformation.Rows(i)("Services"), dtInformation.Rows(i)("P_Cost"), dtInformation.Rows(i)("Discount"),
@@ -73,6 +74,7 @@ Partial Public Class PrintCrystalReport
                                                                                      dtInformation.Rows(i)("NumberOfPrint"), dtInformation.Rows(i)("OldHoldNumber"),
                                                                                       dtInformation.Rows(i)("QtyInHold"), i, dtInformation.Rows(i)("isFamilyCombo"),
                                                                                      CustomerName, False, OrderNumber, 3, WaterID, TabelSetNo)
+                        End If
                         VarisPrint = True
                     End If
                 Next
@@ -200,10 +202,9 @@ Partial Public Class PrintCrystalReport
                     End If
 
                     ' PrintToPrinter takes copies, collated, start page and end page, so this
-                    ' prints one collated copy of pages 1 to 5 only. A ticket that runs to 7 pages
-                    ' of labels loses pages 6 and 7. Every print call in this method uses the same
-                    ' limit.
-                    rpt.PrintToPrinter(1, True, 1, 5)
+                    ' prints one collated copy of all pages, since 0 to 0 selects every page. A
+                    ' ticket that runs to 7 pages of labels prints all 7.
+                    rpt.PrintToPrinter(1, True, 0, 0)
                 Else
                     'Here Multi Printer No
                     Dim PrintersName As DataTable = dtGetAllPrintersInstalledOnComputer()
@@ -268,16 +269,17 @@ Partial Public Class PrintCrystalReport
                             ' If the exact name throws, two searches follow. The first matches the
                             ' item's printer name as a substring. The second matches
                             ' PrintInvoicePrinterNameWithOutTDS. When both find a printer, the
-                            ' second assignment wins, so the ticket goes to the invoice printer
-                            ' and not the item's own printer.
+                            ' first one is kept, so the ticket goes to the item's own printer.
                             Try
                                 rpt2.PrintOptions.PrinterName = PrintersName.Rows(a)("PrinterNameTex")
                             Catch ex As Exception
+                                Dim ItemPrinterFound As Boolean = False
                                 Try
                                     Dim PrinterN As String = PrintersName.Rows(a)("PrinterNameTex")
                                     Dim _Scope As New System.Management.ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & PrinterN & "%'")
                                     For Each Printers As ManagementObject In _Scope.Get
                                         rpt2.PrintOptions.PrinterName = Printers("name")
+                                        ItemPrinterFound = True
                                     Next
 
 
@@ -287,14 +289,13 @@ Partial Public Class PrintCrystalReport
                                 Try
                                     Dim _Scope2 As New System.Management.ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & PrintInvoicePrinterNameWithOutTDS & "%'")
                                     For Each Printers As ManagementObject In _Scope2.Get
-                                        rpt2.PrintOptions.PrinterName = Printers("name")
+                                        If Not ItemPrinterFound Then rpt2.PrintOptions.PrinterName = Printers("name")
                                     Next
                                 Catch ex2 As Exception
                                 End Try
 
                             End Try
-                            ' One collated copy of pages 1 to 5, the same limit as the
-                            ' single-printer ticket.
+                            ' One collated copy of pages 1 to 5.
                             rpt2.PrintToPrinter(1, True, 1, 5)
                             rpt2.Close()
                             rpt2.Dispose()
