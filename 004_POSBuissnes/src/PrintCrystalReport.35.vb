@@ -38,11 +38,11 @@ Partial Public Class PrintCrystalReport
         If dtInfo_With_NewItem.Rows.Count > 0 Then
             Dim OrderNoOfOneHold As Integer = Invoice.GetMaxOrderNo(HoldNumber)
             For iRow As Integer = 0 To dtInfo_With_NewItem.Rows.Count - 1
+                IsAddMoreItem = False
                 For iKitchenItem As Integer = 0 To dtInformation.Rows.Count - 1
                     ' Rows match on ItemName against Product_Desc. A kitchen row whose Quantity is
-                    ' 0 also passes for every new-item row, so it is written once per new-item
-                    ' row.
-                    If dtInformation.Rows(iKitchenItem)("ItemName") = dtInfo_With_NewItem.Rows(iRow)("Product_Desc") Or dtInformation.Rows(iKitchenItem)("Quantity") = 0 Then
+                    ' 0 also passes, but only for the first new-item row, so it is written once.
+                    If dtInformation.Rows(iKitchenItem)("ItemName") = dtInfo_With_NewItem.Rows(iRow)("Product_Desc") Or (iRow = 0 AndAlso dtInformation.Rows(iKitchenItem)("Quantity") = 0) Then
                         InvoiceDataAcces.AddNewTempSlaveWaterTable(dtInformation.Rows(iKitchenItem)("SalePrice"), HoldNumber, dtInformation.Rows(iKitchenItem)("Barcode"), dtInformation.Rows(iKitchenItem)("ItemName"), dtInformation.Rows(iKitchenItem)("G_ID"), dtInformation.Rows(iKitchenItem)("Unit_No"), dtInformation.Rows(iKitchenItem)("Quantity"), dtInformation.Rows(iKitchenItem)("Services"), dtInformation.Rows(iKitchenItem)("P_Cost"), dtInformation.Rows(iKitchenItem)("Discount"), dtInformation.Rows(iKitchenItem)("Tax"), True, dtInformation.Rows(iKitchenItem)("Price_Type"), dtInformation.Rows(iKitchenItem)("P_ID"), dtInformation.Rows(iKitchenItem)("NumberOfPrint"), dtInformation.Rows(iKitchenItem)("OldHoldNumber"), dtInformation.Rows(iKitchenItem)("QtyInHold"), iKitchenItem, dtInformation.Rows(iKitchenItem)("isFamilyCombo"), CustomerName, False, OrderNoOfOneHold, 3, WaterID, TabelSetNo)
                         IsAddMoreItem = True
                     End If
@@ -68,7 +68,8 @@ Partial Public Class PrintCrystalReport
         End If
         Dim rd As New CrystalDecisions.CrystalReports.Engine.ReportDocument
         ' One ReportDocument is reused for every single-printer ticket below, and each Load
-        ' replaces the report it held. It is closed only at the end of this branch.
+        ' replaces the report it held. It is closed when the method ends.
+        Try
         If PrintHold = 1 Then
             'Print Information
             If dtInfo.Rows.Count > 0 Then
@@ -135,8 +136,8 @@ Partial Public Class PrintCrystalReport
                         End Try
                     End Try
                     If TypeOfSystemIsRestaurant = WithOutTimeCounter Then
-                        rd.SetParameterValue("HoldNumber", HoldNumber)
                         Dim HoldName As String = Hold_Table_DataAcces.GetHoldName(HoldNumber)
+                        rd.SetParameterValue("HoldNumber", HoldName)
                         rd.SetParameterValue("CustomerName", CustomerName)
                         rd.SetParameterValue("CaptionType", LetterInTheHoldBuissnes)
                     Else
@@ -169,12 +170,12 @@ Partial Public Class PrintCrystalReport
                             ' TypeOfSystemIsRestaurant as the single-printer path does.
                             If nR_ID = -1 Then
                                 If PrintHoldLanguage = 1 Then
-                                    rd.Load("Rpt\MaintenanceCrystalReports.rpt", OpenReportMethod.OpenReportByDefault)  '(Kurdinish)
+                                    CGrid1.Load("Rpt\MaintenanceCrystalReports.rpt", OpenReportMethod.OpenReportByDefault)  '(Kurdinish)
                                 Else
-                                    rd.Load("Rpt\MaintenanceCrystalReportsArabic.rpt", OpenReportMethod.OpenReportByDefault)  '(Arabic)
+                                    CGrid1.Load("Rpt\MaintenanceCrystalReportsArabic.rpt", OpenReportMethod.OpenReportByDefault)  '(Arabic)
                                 End If
                             Else
-                                rd.Load("Rpt\MaintenanceCrystalReportsWithCustomerName.rpt", OpenReportMethod.OpenReportByDefault)
+                                CGrid1.Load("Rpt\MaintenanceCrystalReportsWithCustomerName.rpt", OpenReportMethod.OpenReportByDefault)
                             End If
                             Try
                                 CGrid1.VerifyDatabase()
@@ -183,10 +184,10 @@ Partial Public Class PrintCrystalReport
                                 CGrid1.SetDataSource(dtInfoByPrinterName)
                             End Try
 
-                            rd.SetParameterValue("Phone", ds.Tables(0).Rows(0)("Comp_Phone"))
-                            rd.SetParameterValue("Comp_ShortName", ds.Tables(0).Rows(0)("Comp_ShortName"))
-                            rd.SetParameterValue("Report_Header", ds.Tables(0).Rows(0)("Report_Header"))
-                            rd.SetParameterValue("Report_Footer", ds.Tables(0).Rows(0)("Report_Footer"))
+                            CGrid1.SetParameterValue("Phone", ds.Tables(0).Rows(0)("Comp_Phone"))
+                            CGrid1.SetParameterValue("Comp_ShortName", ds.Tables(0).Rows(0)("Comp_ShortName"))
+                            CGrid1.SetParameterValue("Report_Header", ds.Tables(0).Rows(0)("Report_Header"))
+                            CGrid1.SetParameterValue("Report_Footer", ds.Tables(0).Rows(0)("Report_Footer"))
 
                             If PrintHoldLanguage = 1 Then '(Kurdinish)
                                 CGrid1.SetParameterValue("StatusOfHold", " New Order ")
@@ -216,7 +217,7 @@ Partial Public Class PrintCrystalReport
                                     Dim searcher2 As System.Management.ManagementObjectSearcher = New System.Management.ManagementObjectSearcher(sqlSelect2)
                                     Dim coll2 As System.Management.ManagementObjectCollection = searcher2.Get()
                                     For Each printer As System.Management.ManagementObject In coll2
-                                        rd.PrintOptions.PrinterName = printer("name")
+                                        CGrid1.PrintOptions.PrinterName = printer("name")
                                     Next
                                 Catch ex2 As Exception
 
@@ -325,12 +326,12 @@ Partial Public Class PrintCrystalReport
                             Dim CGrid1 As New CrystalDecisions.CrystalReports.Engine.ReportDocument
                             If nR_ID = -1 Then
                                 If PrintHoldLanguage = 1 Then
-                                    rd.Load("Rpt\MaintenanceCrystalReports.rpt", OpenReportMethod.OpenReportByDefault)  '(Kurdinish)
+                                    CGrid1.Load("Rpt\MaintenanceCrystalReports.rpt", OpenReportMethod.OpenReportByDefault)  '(Kurdinish)
                                 Else
-                                    rd.Load("Rpt\MaintenanceCrystalReportsArabic.rpt", OpenReportMethod.OpenReportByDefault)  '(Arabic)
+                                    CGrid1.Load("Rpt\MaintenanceCrystalReportsArabic.rpt", OpenReportMethod.OpenReportByDefault)  '(Arabic)
                                 End If
                             Else
-                                rd.Load("Rpt\MaintenanceCrystalReportsWithCustomerName.rpt", OpenReportMethod.OpenReportByDefault)
+                                CGrid1.Load("Rpt\MaintenanceCrystalReportsWithCustomerName.rpt", OpenReportMethod.OpenReportByDefault)
                             End If
                             Try
                                 CGrid1.VerifyDatabase()
@@ -339,10 +340,10 @@ Partial Public Class PrintCrystalReport
                                 CGrid1.SetDataSource(dtInfoByPrinterName)
                             End Try
 
-                            rd.SetParameterValue("Phone", ds.Tables(0).Rows(0)("Comp_Phone"))
-                            rd.SetParameterValue("Comp_ShortName", ds.Tables(0).Rows(0)("Comp_ShortName"))
-                            rd.SetParameterValue("Report_Header", ds.Tables(0).Rows(0)("Report_Header"))
-                            rd.SetParameterValue("Report_Footer", ds.Tables(0).Rows(0)("Report_Footer"))
+                            CGrid1.SetParameterValue("Phone", ds.Tables(0).Rows(0)("Comp_Phone"))
+                            CGrid1.SetParameterValue("Comp_ShortName", ds.Tables(0).Rows(0)("Comp_ShortName"))
+                            CGrid1.SetParameterValue("Report_Header", ds.Tables(0).Rows(0)("Report_Header"))
+                            CGrid1.SetParameterValue("Report_Footer", ds.Tables(0).Rows(0)("Report_Footer"))
 
                             If PrintHoldLanguage = 1 Then '(Kurdinish)
                                 CGrid1.SetParameterValue("StatusOfHold", " *****__Delete Order__***** ")
@@ -462,12 +463,12 @@ Partial Public Class PrintCrystalReport
                             Dim CGrid1 As New CrystalDecisions.CrystalReports.Engine.ReportDocument
                             If nR_ID = -1 Then
                                 If PrintHoldLanguage = 1 Then
-                                    rd.Load("Rpt\MaintenanceCrystalReports.rpt", OpenReportMethod.OpenReportByDefault)  '(Kurdinish)
+                                    CGrid1.Load("Rpt\MaintenanceCrystalReports.rpt", OpenReportMethod.OpenReportByDefault)  '(Kurdinish)
                                 Else
-                                    rd.Load("Rpt\MaintenanceCrystalReportsArabic.rpt", OpenReportMethod.OpenReportByDefault)  '(Arabic)
+                                    CGrid1.Load("Rpt\MaintenanceCrystalReportsArabic.rpt", OpenReportMethod.OpenReportByDefault)  '(Arabic)
                                 End If
                             Else
-                                rd.Load("Rpt\MaintenanceCrystalReportsWithCustomerName.rpt", OpenReportMethod.OpenReportByDefault)
+                                CGrid1.Load("Rpt\MaintenanceCrystalReportsWithCustomerName.rpt", OpenReportMethod.OpenReportByDefault)
                             End If
                             Try
                                 CGrid1.VerifyDatabase()
@@ -476,10 +477,10 @@ Partial Public Class PrintCrystalReport
                                 CGrid1.SetDataSource(dtInfoByPrinterName)
                             End Try
 
-                            rd.SetParameterValue("Phone", ds.Tables(0).Rows(0)("Comp_Phone"))
-                            rd.SetParameterValue("Comp_ShortName", ds.Tables(0).Rows(0)("Comp_ShortName"))
-                            rd.SetParameterValue("Report_Header", ds.Tables(0).Rows(0)("Report_Header"))
-                            rd.SetParameterValue("Report_Footer", ds.Tables(0).Rows(0)("Report_Footer"))
+                            CGrid1.SetParameterValue("Phone", ds.Tables(0).Rows(0)("Comp_Phone"))
+                            CGrid1.SetParameterValue("Comp_ShortName", ds.Tables(0).Rows(0)("Comp_ShortName"))
+                            CGrid1.SetParameterValue("Report_Header", ds.Tables(0).Rows(0)("Report_Header"))
+                            CGrid1.SetParameterValue("Report_Footer", ds.Tables(0).Rows(0)("Report_Footer"))
 
                             If PrintHoldLanguage = 1 Then '(Kurdinish)
                                 CGrid1.SetParameterValue("StatusOfHold", "&&& Add new item &&&")
@@ -505,11 +506,11 @@ Partial Public Class PrintCrystalReport
                                 End Try
                             End Try
 
-                            rd.SetParameterValue("Phone", ds.Tables(0).Rows(0)("Comp_Phone"))
-                            rd.SetParameterValue("Comp_ShortName", ds.Tables(0).Rows(0)("Comp_ShortName"))
-                            rd.SetParameterValue("Report_Header", ds.Tables(0).Rows(0)("Report_Header"))
-                            rd.SetParameterValue("Report_Footer", ds.Tables(0).Rows(0)("Report_Footer"))
-                            rd.SetParameterValue("CustPhone", "")
+                            CGrid1.SetParameterValue("Phone", ds.Tables(0).Rows(0)("Comp_Phone"))
+                            CGrid1.SetParameterValue("Comp_ShortName", ds.Tables(0).Rows(0)("Comp_ShortName"))
+                            CGrid1.SetParameterValue("Report_Header", ds.Tables(0).Rows(0)("Report_Header"))
+                            CGrid1.SetParameterValue("Report_Footer", ds.Tables(0).Rows(0)("Report_Footer"))
+                            CGrid1.SetParameterValue("CustPhone", "")
                             If TypeOfSystemIsRestaurant = WithOutTimeCounter Then
                                 CGrid1.SetParameterValue("HoldNumber", Hold_Table_DataAcces.GetHoldName(HoldNumber))
                                 CGrid1.SetParameterValue("CustomerName", CustomerName)
@@ -550,15 +551,17 @@ Partial Public Class PrintCrystalReport
                     dtPrinter.Dispose()
                 End If
             End If
-            ' Everything is released only inside the PrintHold = 1 branch. When PrintHold is not
-            ' 1, the method returns without closing rd or disposing the three tables.
-            rd.Close()
-            rd.Dispose()
+            ' The three tables are released only inside the PrintHold = 1 branch. When PrintHold
+            ' is not 1, the method returns without disposing them. rd is closed in every case.
             GC.Collect()
             dtInfo.Dispose()
             dtInfo_With_NewItem.Dispose()
             dtInfo_With_DeletedItem.Dispose()
         End If
+        Finally
+            rd.Close()
+            rd.Dispose()
+        End Try
 
     End Sub
 
