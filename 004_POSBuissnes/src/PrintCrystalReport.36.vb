@@ -59,6 +59,7 @@ Partial Public Class PrintCrystalReport
             ' path and 2 on the additions path.
             Dim MaxDOrderNo As Integer = Invoice.GetMaxDOrderNo(HoldNumber)
             For dd As Integer = 0 To dtsyaraa.Rows.Count - 1
+                IsKanAdded = False
                 For kn As Integer = 0 To dtInformation.Rows.Count - 1
                     ' Or evaluates both sides on every pass. A current line is recorded when its
                     ' name equals the cancelled description. A current line with zero quantity is
@@ -110,8 +111,9 @@ Partial Public Class PrintCrystalReport
         End If
 
         Dim crReportDocument As ReportDocument = New ReportDocument
-        ' Ticket printing and the closing disposal happen only when PrintHold is 1. The temp-table
-        ' recording above runs either way.
+        Try
+        ' Ticket printing happens only when PrintHold is 1, and the closing disposal runs either
+        ' way. The temp-table recording above runs either way.
         If SharedModule.PrintHold = 1 Then
             If dtdbkan.Rows.Count > 0 Then
                 ' With 1, the whole list goes to the single hold printer. Otherwise every
@@ -266,7 +268,7 @@ Partial Public Class PrintCrystalReport
                                     Dim oReturnCollection As ManagementObjectCollection = oMs.Get()
                                     Dim oReturn As ManagementObject
                                     For Each oReturn In oReturnCollection
-                                        crReportDocument.PrintOptions.PrinterName = oReturn("name")
+                                        cReportDocument.PrintOptions.PrinterName = oReturn("name")
                                     Next
                                 Catch ex1 As Exception
 
@@ -419,7 +421,7 @@ Partial Public Class PrintCrystalReport
                                     Dim oReturnCollection As ManagementObjectCollection = oMs.Get()
                                     Dim oReturn As ManagementObject
                                     For Each oReturn In oReturnCollection
-                                        crReportDocument.PrintOptions.PrinterName = oReturn("name")
+                                        cReportDocument.PrintOptions.PrinterName = oReturn("name")
                                     Next
                                 Catch ex1 As Exception
 
@@ -573,7 +575,7 @@ Partial Public Class PrintCrystalReport
                                     Dim oReturnCollection As ManagementObjectCollection = oMs.Get()
                                     Dim oReturn As ManagementObject
                                     For Each oReturn In oReturnCollection
-                                        crReportDocument.PrintOptions.PrinterName = oReturn("name")
+                                        cReportDocument.PrintOptions.PrinterName = oReturn("name")
                                     Next
                                 Catch ex1 As Exception
 
@@ -590,6 +592,8 @@ Partial Public Class PrintCrystalReport
                     PrintersData.Dispose()
                 End If
             End If
+        End If
+        Finally
             ' The document is closed only after all three ticket kinds, since the new, cancel and
             ' add tickets share it. The tables are disposed last because they served as its data
             ' sources.
@@ -599,7 +603,7 @@ Partial Public Class PrintCrystalReport
             dtdbkan.Dispose()
             dtsyaraa.Dispose()
             dtintOrderMaster.Dispose()
-        End If
+        End Try
     End Sub
 
 #End Region
