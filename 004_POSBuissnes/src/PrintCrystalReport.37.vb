@@ -15,6 +15,7 @@ Partial Public Class PrintCrystalReport
     Public Shared Sub PrintDetailsOfInvoiceByInvoiceID_FromRestMain1111(InvoiceID As Integer, point_No As Integer, CompanyIncludeTax As Boolean)
         Dim dt As New DataTable
         dt = SalesReportMaker.GetAllInformationAboutTax(CompanyIncludeTax, InvoiceID, "-1", "-1", ":", ":", point_No)
+        If dt.Rows.Count = 0 Then Exit Sub
         Dim newReportDocument As New ReportDocument
         ' Only 1 selects the English layouts; any other value falls through to the Arabic ones.
         If LanguageOfInvoiceOnClickButtonPrintInvoice = 1 Then
@@ -97,9 +98,12 @@ Partial Public Class PrintCrystalReport
             End Try
 
             ' One copy, collated, pages 1 through 5 only.
-            newReportDocument.PrintToPrinter(1, True, 1, 5)
-            newReportDocument.Close()
-            newReportDocument.Dispose()
+            Try
+                newReportDocument.PrintToPrinter(1, True, 1, 5)
+            Finally
+                newReportDocument.Close()
+                newReportDocument.Dispose()
+            End Try
             GC.Collect()
             dt.Dispose()
         End If
