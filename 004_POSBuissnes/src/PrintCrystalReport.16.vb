@@ -299,7 +299,7 @@ Partial Public Class PrintCrystalReport
                             Reports.SetParameterValue("Report_Footer", Print_DataSet.Tables(0).Rows(0).Item("Report_Footer"))
 
                             If StatusOfHold = 1 Then
-                                Reports.SetParameterValue("StatusOfHold", "'" & ChangeReports("ParamStatusOfHold") & "'")
+                                Reports.SetParameterValue("StatusOfHold", ChangeReports("ParamStatusOfHold"))
                                 Reports.SetParameterValue("Cancel", " ")
                             Else
                                 Reports.SetParameterValue("StatusOfHold", " جديد ")
@@ -425,8 +425,8 @@ Partial Public Class PrintCrystalReport
                     Report.SetParameterValue("HoldNumber", Hold_Table_DataAcces.GetHoldName(HoldNumber))
 
                     If StatusOfHold = 1 Then
-                        Report.SetParameterValue("StatusOfHold", "'" & ChangeReports("ParamStatusOfHoldDel") & "'")
-                        Report.SetParameterValue("Cancel", "'" & ChangeReports("ParamCancel") & "'")
+                        Report.SetParameterValue("StatusOfHold", ChangeReports("ParamStatusOfHoldDel"))
+                        Report.SetParameterValue("Cancel", ChangeReports("ParamCancel"))
                     Else
                         Report.SetParameterValue("StatusOfHold", "*****__ حذف من الطلب__***** ")
                         Report.SetParameterValue("Cancel", "  الغاء الطلب  ")
@@ -527,8 +527,8 @@ Partial Public Class PrintCrystalReport
                             Reports.SetParameterValue("Report_Footer", Print_DataSet.Tables(0).Rows(0).Item("Report_Footer"))
 
                             If StatusOfHold = 1 Then
-                                Reports.SetParameterValue("StatusOfHold", "'" & ChangeReports("ParamStatusOfHoldDel") & "'")
-                                Reports.SetParameterValue("Cancel", "'" & ChangeReports("ParamCancel") & "'")
+                                Reports.SetParameterValue("StatusOfHold", ChangeReports("ParamStatusOfHoldDel"))
+                                Reports.SetParameterValue("Cancel", ChangeReports("ParamCancel"))
                             Else
                                 Reports.SetParameterValue("StatusOfHold", "*****__ حذف من الطلب__***** ")
                                 Reports.SetParameterValue("Cancel", "  الغاء الطلب  ")
@@ -622,7 +622,7 @@ Partial Public Class PrintCrystalReport
                     Report.SetParameterValue("HoldNumber", Hold_Table_DataAcces.GetHoldName(HoldNumber))
                     ' Added lines use ParamStatusOfHoldAdd, and Cancel is left blank.
                     If StatusOfHold = 1 Then
-                        Report.SetParameterValue("StatusOfHold", "'" & ChangeReports("ParamStatusOfHoldAdd") & "'")
+                        Report.SetParameterValue("StatusOfHold", ChangeReports("ParamStatusOfHoldAdd"))
                         Report.SetParameterValue("Cancel", " ")
                     Else
                         Report.SetParameterValue("StatusOfHold", "&&& اضافة الى الطلب &&&")
@@ -719,7 +719,7 @@ Partial Public Class PrintCrystalReport
                             Reports.SetParameterValue("Report_Footer", Print_DataSet.Tables(0).Rows(0).Item("Report_Footer"))
 
                             If StatusOfHold = 1 Then
-                                Reports.SetParameterValue("StatusOfHold", "'" & ChangeReports("ParamStatusOfHoldAdd") & "'")
+                                Reports.SetParameterValue("StatusOfHold", ChangeReports("ParamStatusOfHoldAdd"))
                                 Reports.SetParameterValue("Cancel", " ")
                             Else
                                 Reports.SetParameterValue("StatusOfHold", "&&& اضافة الى الطلب &&&")
