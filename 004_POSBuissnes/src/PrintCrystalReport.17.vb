@@ -124,7 +124,7 @@ Partial Public Class PrintCrystalReport
                     End If
 
                     If PrintHoldLanguage = 1 Then
-                        rptDocument.SetParameterValue("StatusOfHold", "'" & ChangeReports("ParamStatusOfHold") & "'")
+                        rptDocument.SetParameterValue("StatusOfHold", ChangeReports("ParamStatusOfHold"))
                         ' Every parameter the template declares needs a value before printing, so
                         ' Cancel gets a single space on tickets that show no cancel line.
                         rptDocument.SetParameterValue("Cancel", " ")
@@ -229,7 +229,7 @@ Partial Public Class PrintCrystalReport
                             End If
 
                             If PrintHoldLanguage = 1 Then
-                                rptPrinterDocument.SetParameterValue("StatusOfHold", "'" & ChangeReports("ParamStatusOfHold") & "'")
+                                rptPrinterDocument.SetParameterValue("StatusOfHold", ChangeReports("ParamStatusOfHold"))
                                 rptPrinterDocument.SetParameterValue("Cancel", " ")
                             Else
                                 rptPrinterDocument.SetParameterValue("StatusOfHold", " جديد ")
@@ -341,8 +341,8 @@ Partial Public Class PrintCrystalReport
                     If PrintHoldLanguage = 1 Then
                         ' The removed ticket fills Cancel with real text, unlike the new and added
                         ' tickets.
-                        rptDocument.SetParameterValue("StatusOfHold", "'" & ChangeReports("ParamStatusOfHoldDel") & "'")
-                        rptDocument.SetParameterValue("Cancel", "'" & ChangeReports("ParamCancel") & "'")
+                        rptDocument.SetParameterValue("StatusOfHold", ChangeReports("ParamStatusOfHoldDel"))
+                        rptDocument.SetParameterValue("Cancel", ChangeReports("ParamCancel"))
                     Else
                         rptDocument.SetParameterValue("StatusOfHold", "*****__ حذف من الطلب__***** ")
                         rptDocument.SetParameterValue("Cancel", "  الغاء الطلب  ")
@@ -418,8 +418,8 @@ Partial Public Class PrintCrystalReport
                             End If
 
                             If PrintHoldLanguage = 1 Then
-                                rptPrinterDocument.SetParameterValue("StatusOfHold", "'" & ChangeReports("ParamStatusOfHoldDel") & "'")
-                                rptPrinterDocument.SetParameterValue("Cancel", "'" & ChangeReports("ParamCancel") & "'")
+                                rptPrinterDocument.SetParameterValue("StatusOfHold", ChangeReports("ParamStatusOfHoldDel"))
+                                rptPrinterDocument.SetParameterValue("Cancel", ChangeReports("ParamCancel"))
                             Else
                                 rptPrinterDocument.SetParameterValue("StatusOfHold", "*****__ حذف من الطلب__***** ")
                                 rptPrinterDocument.SetParameterValue("Cancel", "  الغاء الطلب  ")
@@ -500,7 +500,7 @@ Partial Public Class PrintCrystalReport
 
                     rptDocument.SetParameterValue("HoldNumber", POSDataAccess.Hold_Table_DataAcces.GetDName(HoldNumber))
                     If PrintHoldLanguage = 1 Then
-                        rptDocument.SetParameterValue("StatusOfHold", "'" & ChangeReports("ParamStatusOfHoldAdd") & "'")
+                        rptDocument.SetParameterValue("StatusOfHold", ChangeReports("ParamStatusOfHoldAdd"))
                         rptDocument.SetParameterValue("Cancel", " ")
                     Else
                         rptDocument.SetParameterValue("StatusOfHold", "&&& اضافة الى الطلب &&&")
@@ -585,7 +585,7 @@ Partial Public Class PrintCrystalReport
                             End Try
 
                             If PrintHoldLanguage = 1 Then
-                                rptPrinterDocument.SetParameterValue("StatusOfHold", "'" & ChangeReports("ParamStatusOfHoldAdd") & "'")
+                                rptPrinterDocument.SetParameterValue("StatusOfHold", ChangeReports("ParamStatusOfHoldAdd"))
                                 rptPrinterDocument.SetParameterValue("Cancel", " ")
                             Else
                                 rptPrinterDocument.SetParameterValue("StatusOfHold", "&&& اضافة الى الطلب &&&")
