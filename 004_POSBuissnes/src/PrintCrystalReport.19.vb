@@ -170,17 +170,17 @@ Partial Public Class PrintCrystalReport
                             ' Only the first row's order type is read, so each ticket shows a
                             ' single type.
                             If d.Rows(0).Item("Order_Type_No") = OrderType.Delivery Then
-                                ' English type names are quoted like the label formulas, while the
-                                ' Arabic ones below are passed as plain text.
-                                rptIn.SetParameterValue("OrderType", "'" & ChangeReports("ParamDelivery") & "'")
+                                ' English type names come from ChangeReports, while the Arabic
+                                ' ones below are fixed text.
+                                rptIn.SetParameterValue("OrderType", ChangeReports("ParamDelivery"))
                             ElseIf d.Rows(0).Item("Order_Type_No") = OrderType.Table Then
-                                rptIn.SetParameterValue("OrderType", "'" & ChangeReports("ParamTable") & "'")
+                                rptIn.SetParameterValue("OrderType", ChangeReports("ParamTable"))
                             ElseIf d.Rows(0).Item("Order_Type_No") = OrderType.TakeAway Then
-                                rptIn.SetParameterValue("OrderType", "'" & ChangeReports("ParamTakeAway") & "'")
+                                rptIn.SetParameterValue("OrderType", ChangeReports("ParamTakeAway"))
                             ElseIf d.Rows(0).Item("Order_Type_No") = OrderType.Order Then
-                                rptIn.SetParameterValue("OrderType", "'" & ChangeReports("ParamOrder") & "'")
+                                rptIn.SetParameterValue("OrderType", ChangeReports("ParamOrder"))
                             Else
-                                rptIn.SetParameterValue("OrderType", "'" & ChangeReports("ParamPaidTable") & "'")
+                                rptIn.SetParameterValue("OrderType", ChangeReports("ParamPaidTable"))
                             End If
                         Else
                             If d.Rows(0).Item("Order_Type_No") = OrderType.Delivery Then
