@@ -105,8 +105,8 @@ Partial Public Class PrintCrystalReport
 
 
                                     If SharedModule.PrintOrderWithTDSLanguage = 1 Then
-                                        rpt.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamTableHash") & "'")
-                                        rpt.SetParameterValue("OrderType", "'" & ChangeReports("ParamTable") & "'")
+                                        rpt.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamTableHash"))
+                                        rpt.SetParameterValue("OrderType", ChangeReports("ParamTable"))
                                     Else
                                         rpt.SetParameterValue("ShortNameOfTheNumbering", ": رقم الطاولة")
                                         rpt.SetParameterValue("OrderType", " طاولة ")
@@ -117,17 +117,17 @@ Partial Public Class PrintCrystalReport
                                         ' the whole invoice. The comparison is late bound against
                                         ' the OrderType values.
                                         If dtReport.Rows(0).Item("Order_Type_No") = OrderType.Delivery Then
-                                            rpt.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamDelivery") & "'")
+                                            rpt.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamDelivery"))
                                         ElseIf dtReport.Rows(0).Item("Order_Type_No") = OrderType.Table Then
-                                            rpt.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamTable") & "'")
+                                            rpt.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamTable"))
                                         ElseIf dtReport.Rows(0).Item("Order_Type_No") = OrderType.TakeAway Then
-                                            rpt.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamTakeAway") & "'")
+                                            rpt.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamTakeAway"))
                                         ElseIf dtReport.Rows(0).Item("Order_Type_No") = OrderType.Order Then
-                                            rpt.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamOrder") & "'")
+                                            rpt.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamOrder"))
                                         Else
                                             ' Any order type other than Delivery, Table, TakeAway
                                             ' or Order falls through to the paid-table caption.
-                                            rpt.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamPaidTable") & "'")
+                                            rpt.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamPaidTable"))
                                         End If
                                     Else
                                         If dtReport.Rows(0).Item("Order_Type_No") = OrderType.Delivery Then
@@ -246,8 +246,8 @@ Partial Public Class PrintCrystalReport
                                     rpt.SetParameterValue("CarInformation", CarInformation)
                                     If SharedModule.OrderNumberingMethod = 0 And nTableNumber <> -1 Then
                                         If SharedModule.PrintOrderWithTDSLanguage = 1 Then
-                                            rpt.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamTableHash") & "'")
-                                            rpt.SetParameterValue("OrderType", "'" & ChangeReports("ParamTable") & "'")
+                                            rpt.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamTableHash"))
+                                            rpt.SetParameterValue("OrderType", ChangeReports("ParamTable"))
                                         Else
                                             rpt.SetParameterValue("ShortNameOfTheNumbering", ": رقم الطاولة")
                                             rpt.SetParameterValue("OrderType", " طاولة ")
@@ -257,15 +257,15 @@ Partial Public Class PrintCrystalReport
 
                                         If SharedModule.PrintOrderWithTDSLanguage = 1 Then
                                             If dtReport.Rows(0).Item("Order_Type_No") = OrderType.Delivery Then
-                                                rpt.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamDelivery") & "'")
+                                                rpt.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamDelivery"))
                                             ElseIf dtReport.Rows(0).Item("Order_Type_No") = OrderType.Table Then
-                                                rpt.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamTable") & "'")
+                                                rpt.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamTable"))
                                             ElseIf dtReport.Rows(0).Item("Order_Type_No") = OrderType.TakeAway Then
-                                                rpt.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamTakeAway") & "'")
+                                                rpt.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamTakeAway"))
                                             ElseIf dtReport.Rows(0).Item("Order_Type_No") = OrderType.Order Then
-                                                rpt.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamOrder") & "'")
+                                                rpt.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamOrder"))
                                             Else
-                                                rpt.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamPaidTable") & "'")
+                                                rpt.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamPaidTable"))
                                             End If
                                         Else
                                             If dtReport.Rows(0).Item("Order_Type_No") = OrderType.Delivery Then
@@ -364,8 +364,8 @@ Partial Public Class PrintCrystalReport
                                     rpt.SetParameterValue("CarInformation", CarInformation)
                                     If SharedModule.OrderNumberingMethod = 0 And nTableNumber <> -1 Then
                                         If SharedModule.PrintOrderWithTDSLanguage = 1 Then
-                                            rpt.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamTableHash") & "'")
-                                            rpt.SetParameterValue("OrderType", "'" & ChangeReports("ParamTable") & "'")
+                                            rpt.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamTableHash"))
+                                            rpt.SetParameterValue("OrderType", ChangeReports("ParamTable"))
                                         Else
                                             rpt.SetParameterValue("ShortNameOfTheNumbering", ": رقم الطاولة")
                                             rpt.SetParameterValue("OrderType", " طاولة ")
@@ -373,15 +373,15 @@ Partial Public Class PrintCrystalReport
                                     Else
                                         If SharedModule.PrintOrderWithTDSLanguage = 1 Then
                                             If dtReport.Rows(0).Item("Order_Type_No") = OrderType.Delivery Then
-                                                rpt.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamDelivery") & "'")
+                                                rpt.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamDelivery"))
                                             ElseIf dtReport.Rows(0).Item("Order_Type_No") = OrderType.Table Then
-                                                rpt.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamTable") & "'")
+                                                rpt.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamTable"))
                                             ElseIf dtReport.Rows(0).Item("Order_Type_No") = OrderType.TakeAway Then
-                                                rpt.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamTakeAway") & "'")
+                                                rpt.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamTakeAway"))
                                             ElseIf dtReport.Rows(0).Item("Order_Type_No") = OrderType.Order Then
-                                                rpt.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamOrder") & "'")
+                                                rpt.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamOrder"))
                                             Else
-                                                rpt.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamPaidTable") & "'")
+                                                rpt.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamPaidTable"))
                                             End If
                                         Else
                                             If dtReport.Rows(0).Item("Order_Type_No") = OrderType.Delivery Then
@@ -475,8 +475,8 @@ Partial Public Class PrintCrystalReport
                                         rpt.SetParameterValue("CarInformation", CarInformation)
                                         If SharedModule.OrderNumberingMethod = 0 And nTableNumber <> -1 Then
                                             If SharedModule.PrintOrderWithTDSLanguage = 1 Then
-                                                rpt.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamTableHash") & "'")
-                                                rpt.SetParameterValue("OrderType", "'" & ChangeReports("ParamTable") & "'")
+                                                rpt.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamTableHash"))
+                                                rpt.SetParameterValue("OrderType", ChangeReports("ParamTable"))
                                             Else
                                                 rpt.SetParameterValue("ShortNameOfTheNumbering", ": رقم الطاولة")
                                                 rpt.SetParameterValue("OrderType", " طاولة ")
@@ -485,15 +485,15 @@ Partial Public Class PrintCrystalReport
                                         Else
                                             If SharedModule.PrintOrderWithTDSLanguage = 1 Then
                                                 If dtReport.Rows(0).Item("Order_Type_No") = OrderType.Delivery Then
-                                                    rpt.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamDelivery") & "'")
+                                                    rpt.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamDelivery"))
                                                 ElseIf dtReport.Rows(0).Item("Order_Type_No") = OrderType.Table Then
-                                                    rpt.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamTable") & "'")
+                                                    rpt.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamTable"))
                                                 ElseIf dtReport.Rows(0).Item("Order_Type_No") = OrderType.TakeAway Then
-                                                    rpt.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamTakeAway") & "'")
+                                                    rpt.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamTakeAway"))
                                                 ElseIf dtReport.Rows(0).Item("Order_Type_No") = OrderType.Order Then
-                                                    rpt.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamOrder") & "'")
+                                                    rpt.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamOrder"))
                                                 Else
-                                                    rpt.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamPaidTable") & "'")
+                                                    rpt.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamPaidTable"))
                                                 End If
                                             Else
                                                 If dtReport.Rows(0).Item("Order_Type_No") = OrderType.Delivery Then
@@ -595,8 +595,8 @@ Partial Public Class PrintCrystalReport
                 rpt.SetParameterValue("CarInformation", CarInformation)
                 If SharedModule.OrderNumberingMethod = 0 And nTableNumber <> -1 Then
                     If SharedModule.PrintOrderWithTDSLanguage = 1 Then
-                        rpt.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamTableHash") & "'")
-                        rpt.SetParameterValue("OrderType", "'" & ChangeReports("ParamTable") & "'")
+                        rpt.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamTableHash"))
+                        rpt.SetParameterValue("OrderType", ChangeReports("ParamTable"))
                     Else
                         rpt.SetParameterValue("ShortNameOfTheNumbering", ": رقم الطاولة")
                         rpt.SetParameterValue("OrderType", " طاولة ")
@@ -604,15 +604,15 @@ Partial Public Class PrintCrystalReport
                 Else
                     If SharedModule.PrintOrderWithTDSLanguage = 1 Then
                         If dtReport.Rows(0).Item("Order_Type_No") = OrderType.Delivery Then
-                            rpt.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamDelivery") & "'")
+                            rpt.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamDelivery"))
                         ElseIf dtReport.Rows(0).Item("Order_Type_No") = OrderType.Table Then
-                            rpt.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamTable") & "'")
+                            rpt.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamTable"))
                         ElseIf dtReport.Rows(0).Item("Order_Type_No") = OrderType.TakeAway Then
-                            rpt.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamTakeAway") & "'")
+                            rpt.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamTakeAway"))
                         ElseIf dtReport.Rows(0).Item("Order_Type_No") = OrderType.Order Then
-                            rpt.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamOrder") & "'")
+                            rpt.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamOrder"))
                         Else
-                            rpt.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamPaidTable") & "'")
+                            rpt.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamPaidTable"))
                         End If
                     Else
                         If dtReport.Rows(0).Item("Order_Type_No") = OrderType.Delivery Then
