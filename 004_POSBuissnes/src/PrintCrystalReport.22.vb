@@ -242,9 +242,9 @@ Partial Public Class PrintCrystalReport
     ' -1 means all cashiers. For one cashier the name comes from the first data row, and is left
     ' blank when there are no rows.
     If CasherID <> -1 Then
-      cryRpt.SetParameterValue("Cashier", "'" & ChangeReports("lblCashier") & "'" & If(dtReportData.Rows.Count > 0, dtReportData.Rows(0)("User_Full_Name"), ""))
+      cryRpt.SetParameterValue("Cashier", ChangeReports("lblCashier") & If(dtReportData.Rows.Count > 0, dtReportData.Rows(0)("User_Full_Name"), ""))
     Else
-      cryRpt.SetParameterValue("Cashier", "'" & ChangeReports("lblCashierAllUser") & "'")
+      cryRpt.SetParameterValue("Cashier", ChangeReports("lblCashierAllUser"))
     End If
 
     ' A trimmed value of ":" means no time was entered, so the day starts at 00:00.
