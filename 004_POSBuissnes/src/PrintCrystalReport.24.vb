@@ -103,7 +103,7 @@ Partial Public Class PrintCrystalReport
             rpt.SetParameterValue("UserNames", UserNames)
         Else
             If LanguageOfReportInSalesReportPage = 1 Then
-                rpt.SetParameterValue("UserNames", "'" & ChangeReports("ParamAllCustomer") & "'")
+                rpt.SetParameterValue("UserNames", ChangeReports("ParamAllCustomer"))
             Else
                 rpt.SetParameterValue("UserNames", "جميع الزبائن")
             End If
@@ -241,7 +241,7 @@ Partial Public Class PrintCrystalReport
             rpt.SetParameterValue("UserNames", UserNames)
         Else
             If LanguageOfReportInSalesReportPage = 1 Then
-                rpt.SetParameterValue("UserNames", "'" & ChangeReports("ParamAllCustomer") & "'")
+                rpt.SetParameterValue("UserNames", ChangeReports("ParamAllCustomer"))
             Else
                 rpt.SetParameterValue("UserNames", "جميع الزبائن")
             End If
