@@ -153,7 +153,7 @@ Partial Public Class PrintCrystalReport
             rd.SetParameterValue("PointNumber", PointNumber)
         Else
             If LanguageOfReportInSalesReportPage = 1 Then
-                rd.SetParameterValue("PointNumber", "'" & ChangeReports("lblPointNumber") & "'")
+                rd.SetParameterValue("PointNumber", ChangeReports("lblPointNumber"))
             Else
                 rd.SetParameterValue("PointNumber", "جميع نقاط البيع")
 
