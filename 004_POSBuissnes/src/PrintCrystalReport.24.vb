@@ -260,10 +260,9 @@ Partial Public Class PrintCrystalReport
 
         End Try
 
-        ' This is the only report that prints itself before returning: one copy, collated, pages 1
-        ' to 5. Pages after the fifth are not sent by this call, and the caller still gets the
-        ' document back for display.
-        rpt.PrintToPrinter(1, True, 1, 5)
+        ' This is the only report that prints itself before returning: one copy, collated, every
+        ' page. The caller still gets the document back for display.
+        rpt.PrintToPrinter(1, True, 0, 0)
         Return rpt
     End Function
 
