@@ -206,8 +206,8 @@ Partial Public Class PrintCrystalReport
             Catch ex1 As Exception
             End Try
         End Try
-        ' One copy, collated, pages 1 to 5 only. Pages after the fifth are not printed.
-        Report.PrintToPrinter(1, True, 1, 5)
+        ' One copy, collated, every page of the report.
+        Report.PrintToPrinter(1, True, 0, 0)
 
         Return Report
     End Function
