@@ -182,11 +182,11 @@ Partial Public Class PrintCrystalReport
     ElseIf Print(9).ToString() = "T" Then
       Try
         ' The A4 layout first tries a printer named "Lable"; the fallback search below matches on
-        ' the A10 printer name, not on "Lable".
+        ' the A4 printer name.
         cryRpt.PrintOptions.PrinterName = "Lable"
       Catch ex As Exception
         Try
-          Dim objMngmntObjectSearcher As ManagementObjectSearcher = New ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & WqlEscape(BarcodePrintOption_PrinterA10Name) & "%'")
+          Dim objMngmntObjectSearcher As ManagementObjectSearcher = New ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & WqlEscape(BarcodePrintOption_PrinterA4Name) & "%'")
           Dim colPrinters As ManagementObjectCollection = objMngmntObjectSearcher.Get()
 
           For Each objManagementObject As ManagementObject In colPrinters
