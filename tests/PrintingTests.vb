@@ -59,6 +59,14 @@ Public Class ReportPrintingTests
         Dim receipt = File.ReadAllText(Directory.GetFiles(spool).Single())
         Assert.Contains("Falafel", receipt)
     End Sub
+
+    ' An invoice number with no rows prints nothing and does not throw.
+    <Fact>
+    Public Sub InvoiceOfAnUnknownNumberPrintsNothing()
+        Dim spool = NewSpool()
+        fx.InFolder(Sub() PrintCrystalReport.PrintDetailsOfInvoiceByInvoiceID_FromRestMain(98765, 1, False))
+        Assert.False(Directory.Exists(spool) AndAlso Directory.GetFiles(spool).Any())
+    End Sub
 End Class
 
 <Collection("WorkingFolder")>
