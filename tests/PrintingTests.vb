@@ -67,6 +67,12 @@ Public Class ReportPrintingTests
         fx.InFolder(Sub() PrintCrystalReport.PrintDetailsOfInvoiceByInvoiceID_FromRestMain(98765, 1, False))
         Assert.False(Directory.Exists(spool) AndAlso Directory.GetFiles(spool).Any())
     End Sub
+
+    ' The daily report of one cashier with no sales in the range is still built.
+    <Fact>
+    Public Sub DailyReportOfACashierWithoutSalesIsBuilt()
+        fx.InFolder(Sub() Assert.NotNull(PrintCrystalReport.PrintDailyReportToSalesProducts(Date.Today.AddYears(-5).ToShortDateString, Date.Today.AddYears(-5).ToShortDateString, 1, 1, ":", ":", 1)))
+    End Sub
 End Class
 
 <Collection("WorkingFolder")>
