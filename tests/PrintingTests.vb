@@ -73,6 +73,14 @@ Public Class ReportPrintingTests
     Public Sub DailyReportOfACashierWithoutSalesIsBuilt()
         fx.InFolder(Sub() Assert.NotNull(PrintCrystalReport.PrintDailyReportToSalesProducts(Date.Today.AddYears(-5).ToShortDateString, Date.Today.AddYears(-5).ToShortDateString, 1, 1, ":", ":", 1)))
     End Sub
+
+    ' The expense report is printed whole, not cut after page 5.
+    <Fact>
+    Public Sub ExpenseReportPrintsEveryPage()
+        Dim spool = NewSpool()
+        fx.InFolder(Sub() PrintCrystalReport.FillTheCrystal_TotalExpenseType(Date.Today.ToShortDateString, Date.Today.ToShortDateString, 1, ":", ":", 0, -1))
+        Assert.Contains("Pages: 0-0", File.ReadAllText(Directory.GetFiles(spool).Single()))
+    End Sub
 End Class
 
 <Collection("WorkingFolder")>
