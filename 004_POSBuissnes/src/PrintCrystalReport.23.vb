@@ -200,9 +200,8 @@ Partial Public Class PrintCrystalReport
             rptdocument.DataDefinition.FormulaFields("lblallcopyrightsreserved").Text = "'" & ChangeReports("lblallcopyrightsreserved") & "'"
 
         End If
-        ' The cashier name comes from the first row. An empty result throws here, before any
-        ' printer is set.
-        rptdocument.SetParameterValue("Cashier", DSalesTable.Rows(0).Item("User_Full_Name"))
+        ' The cashier name comes from the first row, and is left blank when there are no rows.
+        rptdocument.SetParameterValue("Cashier", If(DSalesTable.Rows.Count > 0, DSalesTable.Rows(0).Item("User_Full_Name"), ""))
         rptdocument.SetParameterValue("PointNumber", PointNumber)
         rptdocument.SetParameterValue("FromDate", StartDate)
         rptdocument.SetParameterValue("ToDate", EndDate)
