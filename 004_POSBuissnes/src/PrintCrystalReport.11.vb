@@ -77,9 +77,9 @@ Partial Public Class PrintCrystalReport
 
                         ' A current line is written for a removed row when its ItemName equals the
                         ' removed row's Product_Desc. The comparison is on the text only, so two
-                        ' lines with the same name both match. Any current line with Quantity 0 is
-                        ' also written for every removed row, whatever its name.
-                        If dtInformation.Rows(j).Item("ItemName") = dtDeletedHold.Rows(i).Item("Product_Desc") Or dtInformation.Rows(j).Item("Quantity") = 0 Then
+                        ' lines with the same name both match. A line whose quantity dropped to 0
+                        ' is a removed row itself, so it is written once.
+                        If dtInformation.Rows(j).Item("ItemName") = dtDeletedHold.Rows(i).Item("Product_Desc") Then
                             POSDataAccess.InvoiceDataAcces.AddNewTempSlaveTable(dtInformation.Rows(j).Item("SalePrice"),
                                HoldNumber,
                                dtInformation.Rows(j).Item("Barcode"),
