@@ -198,7 +198,7 @@ Partial Public Class PrintCrystalReport
 
                         ' The English status text comes from ChangeReports. The Arabic layout uses
                         ' fixed Arabic text instead, and Cancel stays blank on a new-order ticket.
-                        doc1.SetParameterValue("StatusOfHold", "'" & ChangeReports("ParamStatusOfHold") & "'")
+                        doc1.SetParameterValue("StatusOfHold", ChangeReports("ParamStatusOfHold"))
                         doc1.SetParameterValue("Cancel", " ")
                     Else
                         doc1.SetParameterValue("StatusOfHold", " جديد ")
@@ -294,7 +294,7 @@ Partial Public Class PrintCrystalReport
 
                             If PrintHoldLanguage = 1 Then
 
-                                dodod.SetParameterValue("StatusOfHold", "'" & ChangeReports("ParamStatusOfHold") & "'")
+                                dodod.SetParameterValue("StatusOfHold", ChangeReports("ParamStatusOfHold"))
                                 dodod.SetParameterValue("Cancel", " ")
                             Else
                                 dodod.SetParameterValue("StatusOfHold", " جديد ")
@@ -403,8 +403,8 @@ Partial Public Class PrintCrystalReport
                     If PrintHoldLanguage = 1 Then
                         ' Cancel tickets fill both StatusOfHold and Cancel, while new and add
                         ' tickets leave Cancel as a single space.
-                        doc1.SetParameterValue("StatusOfHold", "'" & ChangeReports("ParamStatusOfHoldDel") & "'")
-                        doc1.SetParameterValue("Cancel", "'" & ChangeReports("ParamCancel") & "'")
+                        doc1.SetParameterValue("StatusOfHold", ChangeReports("ParamStatusOfHoldDel"))
+                        doc1.SetParameterValue("Cancel", ChangeReports("ParamCancel"))
                     Else
                         doc1.SetParameterValue("StatusOfHold", "*****__ حذف من الطلب__***** ")
                         doc1.SetParameterValue("Cancel", "  الغاء الطلب  ")
@@ -488,8 +488,8 @@ Partial Public Class PrintCrystalReport
 
                             If PrintHoldLanguage = 1 Then
 
-                                dodod.SetParameterValue("StatusOfHold", "'" & ChangeReports("ParamStatusOfHoldDel") & "'")
-                                dodod.SetParameterValue("Cancel", "'" & ChangeReports("ParamCancel") & "'")
+                                dodod.SetParameterValue("StatusOfHold", ChangeReports("ParamStatusOfHoldDel"))
+                                dodod.SetParameterValue("Cancel", ChangeReports("ParamCancel"))
                             Else
                                 dodod.SetParameterValue("StatusOfHold", "*****__ حذف من الطلب__***** ")
                                 dodod.SetParameterValue("Cancel", "  الغاء الطلب  ")
@@ -581,7 +581,7 @@ Partial Public Class PrintCrystalReport
 
                         ' Add tickets use the ParamStatusOfHoldAdd label in English and a fixed
                         ' Arabic caption otherwise.
-                        doc1.SetParameterValue("StatusOfHold", "'" & ChangeReports("ParamStatusOfHoldAdd") & "'")
+                        doc1.SetParameterValue("StatusOfHold", ChangeReports("ParamStatusOfHoldAdd"))
                         doc1.SetParameterValue("Cancel", " ")
                     Else
                         doc1.SetParameterValue("StatusOfHold", "&&& اضافة الى الطلب &&&")
@@ -663,7 +663,7 @@ Partial Public Class PrintCrystalReport
 
                             If PrintHoldLanguage = 1 Then
 
-                                dodod.SetParameterValue("StatusOfHold", "'" & ChangeReports("ParamStatusOfHoldAdd") & "'")
+                                dodod.SetParameterValue("StatusOfHold", ChangeReports("ParamStatusOfHoldAdd"))
                                 dodod.SetParameterValue("Cancel", " ")
                             Else
                                 dodod.SetParameterValue("StatusOfHold", "&&& اضافة الى الطلب &&&")
