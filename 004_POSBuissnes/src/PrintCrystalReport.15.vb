@@ -149,10 +149,10 @@ Partial Public Class PrintCrystalReport
                     rptTable.SetParameterValue("CustomerName", CustomerName)
                     rptTable.SetParameterValue("Comp_logo", "")
                     If ValueOfRDLCbaseOnLanguage = 1 Then
-                        ' English captions are wrapped in single quotes before they are passed.
+                        ' English captions are passed as they are.
                         ' Cancel is a single space rather than an empty string on new and added
                         ' tickets.
-                        rptTable.SetParameterValue("StatusOfHold", "'" & ChangeReports("ParamStatusOfHold") & "'")
+                        rptTable.SetParameterValue("StatusOfHold", ChangeReports("ParamStatusOfHold"))
                         rptTable.SetParameterValue("Cancel", " ")
                     Else
                         rptTable.SetParameterValue("StatusOfHold", " جديد ")
@@ -232,7 +232,7 @@ Partial Public Class PrintCrystalReport
                             rptTable2.SetParameterValue("Cust_Phone", ds.Tables(0).Rows(0)("Cust_Phone"))
                             rptTable2.SetParameterValue("CustomerName", CustomerName)
                             If ValueOfRDLCbaseOnLanguage = 1 Then
-                                rptTable2.SetParameterValue("StatusOfHold", "'" & ChangeReports("ParamStatusOfHold") & "'")
+                                rptTable2.SetParameterValue("StatusOfHold", ChangeReports("ParamStatusOfHold"))
                                 rptTable2.SetParameterValue("Cancel", " ")
                             Else
                                 rptTable2.SetParameterValue("StatusOfHold", " جديد ")
@@ -322,8 +322,8 @@ Partial Public Class PrintCrystalReport
                     If ValueOfRDLCbaseOnLanguage = 1 Then
                         ' Deletion tickets fill Cancel with a real caption. New and added tickets
                         ' leave it as a single space.
-                        rptTable.SetParameterValue("StatusOfHold", "'" & ChangeReports("ParamStatusOfHoldDel") & "'")
-                        rptTable.SetParameterValue("Cancel", "'" & ChangeReports("ParamCancel") & "'")
+                        rptTable.SetParameterValue("StatusOfHold", ChangeReports("ParamStatusOfHoldDel"))
+                        rptTable.SetParameterValue("Cancel", ChangeReports("ParamCancel"))
                     Else
                         rptTable.SetParameterValue("StatusOfHold", "*****__ حذف من الطلب__***** ")
                         rptTable.SetParameterValue("Cancel", "  الغاء الطلب  ")
@@ -387,8 +387,8 @@ Partial Public Class PrintCrystalReport
                             rptTable2.SetParameterValue("Cust_Phone", ds.Tables(0).Rows(0)("Cust_Phone"))
                             rptTable2.SetParameterValue("CustomerName", CustomerName)
                             If ValueOfRDLCbaseOnLanguage = 1 Then
-                                rptTable2.SetParameterValue("StatusOfHold", "'" & ChangeReports("ParamStatusOfHoldDel") & "'")
-                                rptTable2.SetParameterValue("Cancel", "'" & ChangeReports("ParamCancel") & "'")
+                                rptTable2.SetParameterValue("StatusOfHold", ChangeReports("ParamStatusOfHoldDel"))
+                                rptTable2.SetParameterValue("Cancel", ChangeReports("ParamCancel"))
                             Else
                                 rptTable2.SetParameterValue("StatusOfHold", "*****__ حذف من الطلب__***** ")
                                 rptTable2.SetParameterValue("Cancel", "  الغاء الطلب  ")
@@ -451,7 +451,7 @@ Partial Public Class PrintCrystalReport
                     rptTable.SetParameterValue("HoldNumber", Hold_Table_DataAcces.GetHoldName(HoldNumber))
 
                     If ValueOfRDLCbaseOnLanguage = 1 Then
-                        rptTable.SetParameterValue("StatusOfHold", "'" & ChangeReports("ParamStatusOfHoldAdd") & "'")
+                        rptTable.SetParameterValue("StatusOfHold", ChangeReports("ParamStatusOfHoldAdd"))
                         rptTable.SetParameterValue("Cancel", " ")
                     Else
                         rptTable.SetParameterValue("StatusOfHold", "&&& اضافة الى الطلب &&&")
@@ -525,7 +525,7 @@ Partial Public Class PrintCrystalReport
                             rptTable2.SetParameterValue("Cust_Phone", ds.Tables(0).Rows(0)("Cust_Phone"))
                             rptTable2.SetParameterValue("CustomerName", CustomerName)
                             If ValueOfRDLCbaseOnLanguage = 1 Then
-                                rptTable2.SetParameterValue("StatusOfHold", "'" & ChangeReports("ParamStatusOfHoldAdd") & "'")
+                                rptTable2.SetParameterValue("StatusOfHold", ChangeReports("ParamStatusOfHoldAdd"))
                                 rptTable2.SetParameterValue("Cancel", " ")
                             Else
                                 rptTable2.SetParameterValue("StatusOfHold", "&&& اضافة الى الطلب &&&")
