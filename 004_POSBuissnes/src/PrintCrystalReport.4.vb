@@ -191,19 +191,19 @@ Partial Public Class PrintCrystalReport
                                         ' Any Order_Type_No outside the four listed types falls
                                         ' through to the paid-table wording.
                                         If tblInoice.Rows(0).Item("Order_Type_No") = OrderType.Delivery Then
-                                            Report.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamDelivery") & "'")
+                                            Report.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamDelivery"))
 
                                         ElseIf tblInoice.Rows(0).Item("Order_Type_No") = OrderType.Table Then
-                                            Report.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamTable") & "'")
+                                            Report.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamTable"))
 
                                         ElseIf tblInoice.Rows(0).Item("Order_Type_No") = OrderType.TakeAway Then
-                                            Report.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamTakeAway") & "'")
+                                            Report.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamTakeAway"))
 
                                         ElseIf tblInoice.Rows(0).Item("Order_Type_No") = OrderType.Order Then
-                                            Report.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamOrder") & "'")
+                                            Report.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamOrder"))
 
                                         Else
-                                            Report.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamPaidTable") & "'")
+                                            Report.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamPaidTable"))
 
                                         End If
                                     Else
@@ -379,15 +379,15 @@ Partial Public Class PrintCrystalReport
                                     Else
                                         If PrintOrderWithTDSLanguage = 1 Then
                                             If tblInoice.Rows(0).Item("Order_Type_No") = OrderType.Delivery Then
-                                                Report.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamDelivery") & "'")
+                                                Report.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamDelivery"))
                                             ElseIf tblInoice.Rows(0).Item("Order_Type_No") = OrderType.Table Then
-                                                Report.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamTable") & "'")
+                                                Report.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamTable"))
                                             ElseIf tblInoice.Rows(0).Item("Order_Type_No") = OrderType.TakeAway Then
-                                                Report.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamTakeAway") & "'")
+                                                Report.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamTakeAway"))
                                             ElseIf tblInoice.Rows(0).Item("Order_Type_No") = OrderType.Order Then
-                                                Report.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamOrder") & "'")
+                                                Report.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamOrder"))
                                             Else
-                                                Report.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamPaidTable") & "'")
+                                                Report.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamPaidTable"))
 
                                             End If
                                         Else
@@ -546,15 +546,15 @@ Partial Public Class PrintCrystalReport
                                     Else
                                         If PrintOrderWithTDSLanguage = 1 Then
                                             If tblInoice.Rows(0).Item("Order_Type_No") = OrderType.Delivery Then
-                                                Report.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamDelivery") & "'")
+                                                Report.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamDelivery"))
                                             ElseIf tblInoice.Rows(0).Item("Order_Type_No") = OrderType.Table Then
-                                                Report.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamTable") & "'")
+                                                Report.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamTable"))
                                             ElseIf tblInoice.Rows(0).Item("Order_Type_No") = OrderType.TakeAway Then
-                                                Report.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamTakeAway") & "'")
+                                                Report.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamTakeAway"))
                                             ElseIf tblInoice.Rows(0).Item("Order_Type_No") = OrderType.Order Then
-                                                Report.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamOrder") & "'")
+                                                Report.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamOrder"))
                                             Else
-                                                Report.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamPaidTable") & "'")
+                                                Report.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamPaidTable"))
 
                                             End If
                                         Else
@@ -698,15 +698,15 @@ Partial Public Class PrintCrystalReport
                                         Else
                                             If PrintOrderWithTDSLanguage = 1 Then
                                                 If tblInoice.Rows(0).Item("Order_Type_No") = OrderType.Delivery Then
-                                                    Report.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamDelivery") & "'")
+                                                    Report.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamDelivery"))
                                                 ElseIf tblInoice.Rows(0).Item("Order_Type_No") = OrderType.Table Then
-                                                    Report.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamTable") & "'")
+                                                    Report.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamTable"))
                                                 ElseIf tblInoice.Rows(0).Item("Order_Type_No") = OrderType.TakeAway Then
-                                                    Report.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamTakeAway") & "'")
+                                                    Report.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamTakeAway"))
                                                 ElseIf tblInoice.Rows(0).Item("Order_Type_No") = OrderType.Order Then
-                                                    Report.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamOrder") & "'")
+                                                    Report.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamOrder"))
                                                 Else
-                                                    Report.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamPaidTable") & "'")
+                                                    Report.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamPaidTable"))
 
                                                 End If
                                             Else
@@ -913,19 +913,19 @@ Partial Public Class PrintCrystalReport
 
                     If PrintOrderWithTDSLanguage = 1 Then
                         If tblInoice.Rows(0).Item("Order_Type_No") = OrderType.Delivery Then
-                            Report.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamDelivery") & "'")
+                            Report.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamDelivery"))
 
                         ElseIf tblInoice.Rows(0).Item("Order_Type_No") = OrderType.Table Then
-                            Report.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamTable") & "'")
+                            Report.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamTable"))
 
                         ElseIf tblInoice.Rows(0).Item("Order_Type_No") = OrderType.TakeAway Then
-                            Report.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamTakeAway") & "'")
+                            Report.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamTakeAway"))
 
                         ElseIf tblInoice.Rows(0).Item("Order_Type_No") = OrderType.Order Then
-                            Report.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamOrder") & "'")
+                            Report.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamOrder"))
 
                         Else
-                            Report.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamPaidTable") & "'")
+                            Report.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamPaidTable"))
 
                         End If
                     Else
