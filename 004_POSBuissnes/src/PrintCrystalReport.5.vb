@@ -141,22 +141,22 @@ Partial Public Class PrintCrystalReport
                                         ' falls through to the paid-table label.
                                         If dt.Rows(0)("Order_Type_No") = OrderType.Delivery Then
 
-                                            report.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamDelivery") & "'")
+                                            report.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamDelivery"))
                                         ElseIf dt.Rows(0)("Order_Type_No") = OrderType.Table Then
 
-                                            report.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamTable") & "'")
+                                            report.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamTable"))
                                         ElseIf dt.Rows(0)("Order_Type_No") = OrderType.TakeAway Then
 
 
-                                            report.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamTakeAway") & "'")
+                                            report.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamTakeAway"))
                                         ElseIf dt.Rows(0)("Order_Type_No") = OrderType.Order Then
 
 
-                                            report.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamOrder") & "'")
+                                            report.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamOrder"))
                                         Else
 
 
-                                            report.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamPaidTable") & "'")
+                                            report.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamPaidTable"))
                                         End If
                                     Else
                                         ' The Arabic literals follow the same order-type order as
@@ -315,22 +315,22 @@ Partial Public Class PrintCrystalReport
                                         If PrintOrderWithTDSLanguage = 1 Then
                                             If dt.Rows(0)("Order_Type_No") = OrderType.Delivery Then
 
-                                                report.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamDelivery") & "'")
+                                                report.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamDelivery"))
                                             ElseIf dt.Rows(0)("Order_Type_No") = OrderType.Table Then
 
-                                                report.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamTable") & "'")
+                                                report.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamTable"))
                                             ElseIf dt.Rows(0)("Order_Type_No") = OrderType.TakeAway Then
 
 
-                                                report.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamTakeAway") & "'")
+                                                report.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamTakeAway"))
                                             ElseIf dt.Rows(0)("Order_Type_No") = OrderType.Order Then
 
 
-                                                report.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamOrder") & "'")
+                                                report.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamOrder"))
                                             Else
 
 
-                                                report.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamPaidTable") & "'")
+                                                report.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamPaidTable"))
                                             End If
                                         Else
                                             If dt.Rows(0)("Order_Type_No") = OrderType.Delivery Then
@@ -469,22 +469,22 @@ Partial Public Class PrintCrystalReport
                                     If PrintOrderWithTDSLanguage = 1 Then
                                         If dt.Rows(0)("Order_Type_No") = OrderType.Delivery Then
 
-                                            report.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamDelivery") & "'")
+                                            report.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamDelivery"))
                                         ElseIf dt.Rows(0)("Order_Type_No") = OrderType.Table Then
 
-                                            report.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamTable") & "'")
+                                            report.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamTable"))
                                         ElseIf dt.Rows(0)("Order_Type_No") = OrderType.TakeAway Then
 
 
-                                            report.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamTakeAway") & "'")
+                                            report.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamTakeAway"))
                                         ElseIf dt.Rows(0)("Order_Type_No") = OrderType.Order Then
 
 
-                                            report.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamOrder") & "'")
+                                            report.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamOrder"))
                                         Else
 
 
-                                            report.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamPaidTable") & "'")
+                                            report.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamPaidTable"))
                                         End If
                                     Else
                                         If dt.Rows(0)("Order_Type_No") = OrderType.Delivery Then
@@ -620,22 +620,22 @@ Partial Public Class PrintCrystalReport
                                         If PrintOrderWithTDSLanguage = 1 Then
                                             If dt.Rows(0)("Order_Type_No") = OrderType.Delivery Then
 
-                                                report.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamDelivery") & "'")
+                                                report.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamDelivery"))
                                             ElseIf dt.Rows(0)("Order_Type_No") = OrderType.Table Then
 
-                                                report.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamTable") & "'")
+                                                report.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamTable"))
                                             ElseIf dt.Rows(0)("Order_Type_No") = OrderType.TakeAway Then
 
 
-                                                report.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamTakeAway") & "'")
+                                                report.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamTakeAway"))
                                             ElseIf dt.Rows(0)("Order_Type_No") = OrderType.Order Then
 
 
-                                                report.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamOrder") & "'")
+                                                report.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamOrder"))
                                             Else
 
 
-                                                report.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamPaidTable") & "'")
+                                                report.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamPaidTable"))
                                             End If
                                         Else
                                             If dt.Rows(0)("Order_Type_No") = OrderType.Delivery Then
@@ -780,22 +780,22 @@ Partial Public Class PrintCrystalReport
                     If PrintOrderWithTDSLanguage = 1 Then
                         If dt.Rows(0)("Order_Type_No") = OrderType.Delivery Then
 
-                            report.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamDelivery") & "'")
+                            report.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamDelivery"))
                         ElseIf dt.Rows(0)("Order_Type_No") = OrderType.Table Then
 
-                            report.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamTable") & "'")
+                            report.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamTable"))
                         ElseIf dt.Rows(0)("Order_Type_No") = OrderType.TakeAway Then
 
 
-                            report.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamTakeAway") & "'")
+                            report.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamTakeAway"))
                         ElseIf dt.Rows(0)("Order_Type_No") = OrderType.Order Then
 
 
-                            report.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamOrder") & "'")
+                            report.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamOrder"))
                         Else
 
 
-                            report.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamPaidTable") & "'")
+                            report.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamPaidTable"))
                         End If
                     Else
                         If dt.Rows(0)("Order_Type_No") = OrderType.Delivery Then
