@@ -61,15 +61,15 @@ Partial Public Class PrintCrystalReport
         If PrintOrderWithTDSLanguage = 1 Then
             ' Dt must hold at least one row, or Rows(0) throws before anything prints.
             If Dt.Rows(0)("Order_Type_No") = OrderType.Delivery Then
-                ReportSource.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamDelivery") & "'")
+                ReportSource.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamDelivery"))
             ElseIf Dt.Rows(0)("Order_Type_No") = OrderType.Table Then
-                ReportSource.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamTable") & "'")
+                ReportSource.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamTable"))
             ElseIf Dt.Rows(0)("Order_Type_No") = OrderType.TakeAway Then
-                ReportSource.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamTakeAway") & "'")
+                ReportSource.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamTakeAway"))
             ElseIf Dt.Rows(0)("Order_Type_No") = OrderType.Order Then
-                ReportSource.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamOrder") & "'")
+                ReportSource.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamOrder"))
             Else 'OrderType.PaidTable
-                ReportSource.SetParameterValue("ShortNameOfTheNumbering", "'" & ChangeReports("ParamPaidTable") & "'")
+                ReportSource.SetParameterValue("ShortNameOfTheNumbering", ChangeReports("ParamPaidTable"))
             End If
 
         Else
