@@ -317,29 +317,33 @@ Partial Public Class PrintCrystalReport
                                 ' printer.
                                 dodod.PrintOptions.PrinterName = dtAllPrinterInstallOnComputer.Rows(CountPrinterName)("PrinterNameTex")
                             Catch ex As Exception
+                                Dim Found As Boolean = False
                                 Try
                                     Dim PrinterNameTex As String = dtAllPrinterInstallOnComputer.Rows(CountPrinterName)("PrinterNameTex")
                                     Dim search As New ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & PrinterNameTex & "%'")
                                     Dim mycol As ManagementObjectCollection = search.Get()
                                     For Each queryObj As ManagementObject In mycol
                                         dodod.PrintOptions.PrinterName = queryObj("name")
+                                        Found = True
                                     Next
 
                                 Catch exc As Exception
 
                                 End Try
 
-                                Try
-                                    Dim search As New ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & PrintInvoicePrinterNameWithOutTDS & "%'")
-                                    Dim mycol As ManagementObjectCollection = search.Get()
-                                    For Each queryObj As ManagementObject In mycol
-                                        doc1.PrintOptions.PrinterName = queryObj("name")
+                                If Not Found Then
+                                    Try
+                                        Dim search As New ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & PrintInvoicePrinterNameWithOutTDS & "%'")
+                                        Dim mycol As ManagementObjectCollection = search.Get()
+                                        For Each queryObj As ManagementObject In mycol
+                                            dodod.PrintOptions.PrinterName = queryObj("name")
 
-                                    Next
+                                        Next
 
-                                Catch exc As Exception
+                                    Catch exc As Exception
 
-                                End Try
+                                    End Try
+                                End If
                             End Try
 
                             ' Each per-printer report is closed and disposed before the next
