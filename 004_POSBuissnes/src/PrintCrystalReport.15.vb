@@ -254,6 +254,7 @@ Partial Public Class PrintCrystalReport
                                 ' assignment throws.
                                 rptTable2.PrintOptions.PrinterName = PrinterName
                             Catch ex As Exception
+                                Dim Found As Boolean = False
                                 Try
                                     Dim KitchenPrinterName As String = dtPrinter.Rows(printer)("PrinterNameTex")
 
@@ -262,17 +263,20 @@ Partial Public Class PrintCrystalReport
                                     Dim col As Management.ManagementObjectCollection = searcher.Get
                                     For Each printerObject As Management.ManagementObject In col
                                         rptTable2.PrintOptions.PrinterName = printerObject("name")
+                                        Found = True
                                     Next
                                 Catch exPrinter As Exception
                                 End Try
-                                Try
-                                    Dim searcher As New Management.ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & PrinterName & "%'")
-                                    Dim col As Management.ManagementObjectCollection = searcher.Get
-                                    For Each printerObject As Management.ManagementObject In col
-                                        rptTable.PrintOptions.PrinterName = printerObject("name")
-                                    Next
-                                Catch exPrinter As Exception
-                                End Try
+                                If Not Found Then
+                                    Try
+                                        Dim searcher As New Management.ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & PrinterName & "%'")
+                                        Dim col As Management.ManagementObjectCollection = searcher.Get
+                                        For Each printerObject As Management.ManagementObject In col
+                                            rptTable2.PrintOptions.PrinterName = printerObject("name")
+                                        Next
+                                    Catch exPrinter As Exception
+                                    End Try
+                                End If
                             End Try
 
                             ' Each per-printer report is printed, closed and disposed before the
@@ -542,7 +546,7 @@ Partial Public Class PrintCrystalReport
                                     Dim searcher As New Management.ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & PrinterName & "%'")
                                     Dim col As Management.ManagementObjectCollection = searcher.Get
                                     For Each printerObject As Management.ManagementObject In col
-                                        rptTable.PrintOptions.PrinterName = printerObject("name")
+                                        rptTable2.PrintOptions.PrinterName = printerObject("name")
                                     Next
                                 Catch exPrinter As Exception
                                 End Try
