@@ -284,12 +284,12 @@ Partial Public Class PrintCrystalReport
                     ' a PrintCount of 2 gives three copies, and a customer with no region row
                     ' still gets one copy without DeliveryValue or TaxPerInGeneral being set.
                     For iii = 0 To dtDtiver.Rows(0).Item("PrintCount") - 1
-                        Report.PrintToPrinter(1, True, 1, 5)
+                        Report.PrintToPrinter(1, True, 0, 0)
                     Next
                 End If
-                Report.PrintToPrinter(1, True, 1, 5)
+                Report.PrintToPrinter(1, True, 0, 0)
             Else
-                Report.PrintToPrinter(1, True, 1, 5)
+                Report.PrintToPrinter(1, True, 0, 0)
             End If
 
 
