@@ -336,13 +336,12 @@ Partial Public Class PrintCrystalReport
                 ' count is reset from settings index 26, so a changed count applies to one receipt
                 ' only.
                 For F As Integer = 0 To NumberOfPtintDeliveryInvoice - 1
-                    ' Prints one collated copy of pages 1 to 5, so pages after the fifth are not
-                    ' printed.
-                    myreport.PrintToPrinter(1, True, 1, 5)
+                    ' Prints one collated copy of every page.
+                    myreport.PrintToPrinter(1, True, 0, 0)
                 Next
                 NumberOfPtintDeliveryInvoice = settings(26)
             Else
-                myreport.PrintToPrinter(1, True, 1, 5)
+                myreport.PrintToPrinter(1, True, 0, 0)
 
             End If
             ' Close and Dispose release the report engine's hold on the loaded template before the
