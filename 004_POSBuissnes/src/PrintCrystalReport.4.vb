@@ -265,10 +265,9 @@ Partial Public Class PrintCrystalReport
                                 Dim outSettingss() As String = programsettings.GetAllSettings(PointNumber, r_CompID, r_BranchID)
 
                                 If tblInoice.Rows(0).Item("Order_Type_No") = OrderType.Delivery Then
-                                    ' PrintToPrinter prints only pages 1 to 5, so a longer ticket
-                                    ' is cut off. A delivery prints the delivery copy count in one
-                                    ' collated call.
-                                    Report.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 1, 5)
+                                    ' PrintToPrinter prints every page. A delivery prints the
+                                    ' delivery copy count in one collated call.
+                                    Report.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 0, 0)
                                 Else
 
                                     ' For other order types the two settings add up. Setting 155
@@ -276,13 +275,13 @@ Partial Public Class PrintCrystalReport
                                     ' again. For example, both on with a count of 2 gives 3
                                     ' copies, and both off prints nothing.
                                     If CInt(outSettingss(155)) = 1 Then
-                                        Report.PrintToPrinter(1, True, 1, 5)
+                                        Report.PrintToPrinter(1, True, 0, 0)
                                     End If
                                     If CInt(outSettingss(0)) = 1 Then
 
                                         Dim iii As Integer
                                         For iii = 0 To NumberOfPtintDeliveryInvoice - 1
-                                            Report.PrintToPrinter(1, True, 1, 5)
+                                            Report.PrintToPrinter(1, True, 0, 0)
                                         Next
 
                                     End If
@@ -429,9 +428,9 @@ Partial Public Class PrintCrystalReport
 
                                     End Try
                                     If tblInoice.Rows(0).Item("Order_Type_No") = OrderType.Delivery Then
-                                        Report.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 1, 5)
+                                        Report.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 0, 0)
                                     Else
-                                        Report.PrintToPrinter(1, True, 1, 5)
+                                        Report.PrintToPrinter(1, True, 0, 0)
                                     End If
                                     Report.Close()
                                     Report.Dispose()
@@ -603,10 +602,10 @@ Partial Public Class PrintCrystalReport
                                         ' Here delivery copies go out as separate one-copy jobs. A
                                         ' count of 0 or less prints nothing.
                                         For iii = 1 To NumberOfPtintDeliveryInvoice Step 1
-                                            Report.PrintToPrinter(1, True, 1, 5)
+                                            Report.PrintToPrinter(1, True, 0, 0)
                                         Next
                                     Else
-                                        Report.PrintToPrinter(1, True, 1, 5)
+                                        Report.PrintToPrinter(1, True, 0, 0)
 
                                     End If
                                     Report.Close()
@@ -749,9 +748,9 @@ Partial Public Class PrintCrystalReport
 
                                         End Try
                                         If tblInoice.Rows(0).Item("Order_Type_No") = OrderType.Delivery Then
-                                            Report.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 1, 5)
+                                            Report.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 0, 0)
                                         Else
-                                            Report.PrintToPrinter(1, True, 1, 5)
+                                            Report.PrintToPrinter(1, True, 0, 0)
 
                                         End If
                                         Report.Close()
@@ -981,10 +980,10 @@ Partial Public Class PrintCrystalReport
                 If nTableNumber = -1 Or (outSetting(24) And Not nTableNumber = -1) Then
                     If tblInoice.Rows(0).Item("Order_Type_No") = OrderType.Delivery Then
                         ' Delivery prints the delivery copy count and everything else prints one
-                        ' copy, pages 1 to 5 only.
-                        Report.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 1, 5)
+                        ' copy, every page.
+                        Report.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 0, 0)
                     Else
-                        Report.PrintToPrinter(1, True, 1, 5)
+                        Report.PrintToPrinter(1, True, 0, 0)
 
                     End If
                 End If
