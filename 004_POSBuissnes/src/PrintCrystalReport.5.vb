@@ -225,13 +225,12 @@ Partial Public Class PrintCrystalReport
                                 End Try
 
                                 ' Delivery orders print NumberOfPtintDeliveryInvoice collated
-                                ' copies; every other type prints one. Only pages 1 to 5 are sent,
-                                ' so a longer ticket is cut after page 5.
+                                ' copies; every other type prints one. Every page is sent.
                                 If dt.Rows(0)("Order_Type_No") = OrderType.Delivery Then
 
-                                    report.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 1, 5)
+                                    report.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 0, 0)
                                 Else
-                                    report.PrintToPrinter(1, True, 1, 5)
+                                    report.PrintToPrinter(1, True, 0, 0)
                                 End If
 
                                 ' The report is closed and disposed before the next group is
@@ -381,9 +380,9 @@ Partial Public Class PrintCrystalReport
 
                                     If dt.Rows(0)("Order_Type_No") = OrderType.Delivery Then
 
-                                        report.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 1, 5)
+                                        report.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 0, 0)
                                     Else
-                                        report.PrintToPrinter(1, True, 1, 5)
+                                        report.PrintToPrinter(1, True, 0, 0)
                                     End If
 
                                     report.Close()
@@ -536,9 +535,9 @@ Partial Public Class PrintCrystalReport
 
                                 If dt.Rows(0)("Order_Type_No") = OrderType.Delivery Then
 
-                                    report.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 1, 5)
+                                    report.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 0, 0)
                                 Else
-                                    report.PrintToPrinter(1, True, 1, 5)
+                                    report.PrintToPrinter(1, True, 0, 0)
                                 End If
 
                                 report.Close()
@@ -686,9 +685,9 @@ Partial Public Class PrintCrystalReport
 
                                     If dt.Rows(0)("Order_Type_No") = OrderType.Delivery Then
 
-                                        report.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 1, 5)
+                                        report.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 0, 0)
                                     Else
-                                        report.PrintToPrinter(1, True, 1, 5)
+                                        report.PrintToPrinter(1, True, 0, 0)
                                     End If
 
                                     report.Close()
@@ -848,9 +847,9 @@ Partial Public Class PrintCrystalReport
                 ' NumberOfPtintDeliveryInvoice copies, every other type prints one.
                 If dt.Rows(0)("Order_Type_No") = OrderType.Delivery Then
 
-                    report.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 1, 5)
+                    report.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 0, 0)
                 Else
-                    report.PrintToPrinter(1, True, 1, 5)
+                    report.PrintToPrinter(1, True, 0, 0)
                 End If
 
                 report.Close()
