@@ -114,8 +114,8 @@ Partial Public Class PrintCrystalReport
 
         End Try
 
-        ' One copy, collated, pages 1 to 5 only; pages after the fifth are not printed.
-        ReportSource.PrintToPrinter(1, True, 1, 5)
+        ' One copy, collated, every page.
+        ReportSource.PrintToPrinter(1, True, 0, 0)
 
         ReportSource.Close()
         ReportSource.Dispose()
@@ -280,7 +280,7 @@ Partial Public Class PrintCrystalReport
         End Try
 
         Try
-            report.PrintToPrinter(1, True, 1, 5)
+            report.PrintToPrinter(1, True, 0, 0)
         Catch ex As Exception
             ' LineNo is whatever value the shared field holds at this moment.
             WriteError(ex.Message, LineNo, "PrintKitchenReportFromScreenOrders", OrderNo)
