@@ -74,8 +74,8 @@ Partial Public Class PrintCrystalReport
             Catch
             End Try
         End Try
-        ' Prints one copy, uncollated, pages 1 to 5 only.
-        Rptdocument.PrintToPrinter(1, False, 1, 5)
+        ' Prints one copy, uncollated, every page.
+        Rptdocument.PrintToPrinter(1, False, 0, 0)
 
         Return Rptdocument
     End Function
