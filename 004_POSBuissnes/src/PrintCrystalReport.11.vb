@@ -258,11 +258,10 @@ Partial Public Class PrintCrystalReport
 
                             End If
 
-                            ' The PrintToPrinter arguments are one copy, collated, from page 1 to
-                            ' page 5. A ticket longer than five pages is cut off. A failure in the
-                            ' parameter setting or the printing is caught here, so the removed and
-                            ' added tickets are still attempted.
-                            rptHold.PrintToPrinter(1, True, 1, 5)
+                            ' The PrintToPrinter arguments are one copy, collated, every page. A
+                            ' failure in the parameter setting or the printing is caught here, so
+                            ' the removed and added tickets are still attempted.
+                            rptHold.PrintToPrinter(1, True, 0, 0)
                         Catch ex As Exception
                         End Try
 
@@ -376,7 +375,7 @@ Partial Public Class PrintCrystalReport
                                 ' the next printer is handled. GC.Collect then forces a
                                 ' collection. The data table returned for that printer is disposed
                                 ' as well.
-                                rptHoldFilter.PrintToPrinter(1, True, 1, 5)
+                                rptHoldFilter.PrintToPrinter(1, True, 0, 0)
                                 CloseReport(HoldCrystalReportsFilter)
                                 CloseReport(HoldCrystalReportsFilterWithOutCustomerId)
                                 CloseReport(HoldCrystalReportsFilterArabic)
@@ -461,7 +460,7 @@ Partial Public Class PrintCrystalReport
 
                         ' This print is not wrapped in its own Try, unlike the new-order print. A
                         ' failure here skips the added-lines ticket and the final cleanup.
-                        rptHold.PrintToPrinter(1, True, 1, 5)
+                        rptHold.PrintToPrinter(1, True, 0, 0)
                     Else
 
 
@@ -550,7 +549,7 @@ Partial Public Class PrintCrystalReport
                                     End Try
                                 End Try
 
-                                rptHoldFilter.PrintToPrinter(1, True, 1, 5)
+                                rptHoldFilter.PrintToPrinter(1, True, 0, 0)
                                 CloseReport(HoldCrystalReportsFilter)
                                 CloseReport(HoldCrystalReportsFilterArabic)
                                 CloseReport(HoldCrystalReportsFilterWithOutCustomerId)
@@ -631,7 +630,7 @@ Partial Public Class PrintCrystalReport
 
                         End If
 
-                        rptHold.PrintToPrinter(1, True, 1, 5)
+                        rptHold.PrintToPrinter(1, True, 0, 0)
                     Else
 
                         Dim dtPrinters As DataTable = dtGetAllPrintersInstalledOnComputer()
@@ -739,7 +738,7 @@ Partial Public Class PrintCrystalReport
                                     End Try
                                 End Try
 
-                                rptHoldFilter.PrintToPrinter(1, True, 1, 5)
+                                rptHoldFilter.PrintToPrinter(1, True, 0, 0)
                                 CloseReport(HoldCrystalReportsFilter)
                                 CloseReport(HoldCrystalReportsFilterWithOutCustomerId)
                                 CloseReport(HoldCrystalReportsFilterArabic)
