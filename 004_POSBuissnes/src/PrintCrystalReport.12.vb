@@ -239,9 +239,8 @@ Partial Public Class PrintCrystalReport
                         doc1.SetParameterValue("CustomerName", _R_CustomerName)
                         doc1.SetParameterValue("CaptionType", LetterInTheHoldBuissnes)
                     End If
-                    ' This prints one collated copy of pages 1 to 5 only, so a longer ticket is
-                    ' cut after page 5.
-                    doc1.PrintToPrinter(1, True, 1, 5)
+                    ' This prints one collated copy of every page.
+                    doc1.PrintToPrinter(1, True, 0, 0)
 
                 Else
                     Dim dtAllPrinterInstallOnComputer As DataTable
@@ -349,7 +348,7 @@ Partial Public Class PrintCrystalReport
                             ' Each per-printer report is closed and disposed before the next
                             ' printer is handled, so Crystal engine resources do not build up
                             ' across the loop.
-                            dodod.PrintToPrinter(1, True, 1, 5)
+                            dodod.PrintToPrinter(1, True, 0, 0)
                             dodod.Close()
                             dodod.Dispose()
                             daReportCashieringdodod.Dispose()
@@ -441,7 +440,7 @@ Partial Public Class PrintCrystalReport
 
                     End If
 
-                    doc1.PrintToPrinter(1, True, 1, 5)
+                    doc1.PrintToPrinter(1, True, 0, 0)
 
                 Else
                     Dim dtAllPrinterInstallOnComputer As DataTable
@@ -529,7 +528,7 @@ Partial Public Class PrintCrystalReport
 
                             End Try
 
-                            dodod.PrintToPrinter(1, True, 1, 5)
+                            dodod.PrintToPrinter(1, True, 0, 0)
                             dodod.Close()
                             dodod.Dispose()
                             GC.Collect()
@@ -617,7 +616,7 @@ Partial Public Class PrintCrystalReport
                         doc1.SetParameterValue("CaptionType", LetterInTheHoldBuissnes)
 
                     End If
-                    doc1.PrintToPrinter(1, True, 1, 5)
+                    doc1.PrintToPrinter(1, True, 0, 0)
 
                 Else
                     Dim dtAllPrinterInstallOnComputer As DataTable
@@ -719,7 +718,7 @@ Partial Public Class PrintCrystalReport
 
 
                             End Try
-                            dodod.PrintToPrinter(1, True, 1, 5)
+                            dodod.PrintToPrinter(1, True, 0, 0)
                             dodod.Close()
                             dodod.Dispose()
                             GC.Collect()
