@@ -241,9 +241,8 @@ Partial Public Class PrintCrystalReport
 
                         End If
 
-                        ' The arguments mean one copy, collated, pages 1 to 5. A ticket longer
-                        ' than five pages is cut off.
-                        ReportHold.PrintToPrinter(1, True, 1, 5)
+                        ' The arguments mean one copy, collated, every page.
+                        ReportHold.PrintToPrinter(1, True, 0, 0)
                     Catch ex As Exception
 
                     End Try
@@ -361,7 +360,7 @@ Partial Public Class PrintCrystalReport
                             ' Each station report is closed and disposed, and a collection is
                             ' forced, before the next printer is handled. This stops the loop from
                             ' holding every report open at once.
-                            ReportHoldFac.PrintToPrinter(1, True, 1, 5)
+                            ReportHoldFac.PrintToPrinter(1, True, 0, 0)
                             ReportHoldFac.Close()
                             ReportHoldFac.Dispose()
                             Finally
@@ -461,7 +460,7 @@ Partial Public Class PrintCrystalReport
 
                     ' This print is not wrapped in a Try, so a printer or parameter error here
                     ' stops the method before the addition ticket is printed.
-                    ReportHold.PrintToPrinter(1, True, 1, 5)
+                    ReportHold.PrintToPrinter(1, True, 0, 0)
 
 
                 Else
@@ -547,7 +546,7 @@ Partial Public Class PrintCrystalReport
                             End Try
 
 
-                            ReportHoldFac.PrintToPrinter(1, True, 1, 5)
+                            ReportHoldFac.PrintToPrinter(1, True, 0, 0)
                             ReportHoldFac.Close()
                             ReportHoldFac.Dispose()
                             GC.Collect()
@@ -625,7 +624,7 @@ Partial Public Class PrintCrystalReport
 
                     End If
 
-                    ReportHold.PrintToPrinter(1, True, 1, 5)
+                    ReportHold.PrintToPrinter(1, True, 0, 0)
 
                 Else
 
@@ -731,8 +730,8 @@ Partial Public Class PrintCrystalReport
 
                             End Try
                             ' The arguments are the same as for the other tickets: one copy,
-                            ' collated, pages 1 to 5.
-                            ReportHoldFac.PrintToPrinter(1, True, 1, 5)
+                            ' collated, every page.
+                            ReportHoldFac.PrintToPrinter(1, True, 0, 0)
                             ReportHoldFac.Close()
                             ReportHoldFac.Dispose()
                             GC.Collect()
