@@ -189,9 +189,8 @@ Partial Public Class PrintCrystalReport
                         rptTable.SetParameterValue("CaptionType", LetterInTheHoldBuissnes)
                     End If
 
-                    ' Prints one collated copy of pages 1 to 5. Any page after the fifth is not
-                    ' printed.
-                    rptTable.PrintToPrinter(1, True, 1, 5)
+                    ' Prints one collated copy of every page.
+                    rptTable.PrintToPrinter(1, True, 0, 0)
 
                 Else
                     Dim dtPrinter As DataTable
@@ -283,7 +282,7 @@ Partial Public Class PrintCrystalReport
                             ' next printer is handled. GC.Collect then runs, so only one of these
                             ' documents stays open at a time.
                             Try
-                                rptTable2.PrintToPrinter(1, True, 1, 5)
+                                rptTable2.PrintToPrinter(1, True, 0, 0)
                             Finally
                                 rptTable2.Close()
                                 rptTable2.Dispose()
@@ -358,7 +357,7 @@ Partial Public Class PrintCrystalReport
                         rptTable.SetParameterValue("CustomerName", _R_CustomerName)
                         rptTable.SetParameterValue("CaptionType", LetterInTheHoldBuissnes)
                     End If
-                    rptTable.PrintToPrinter(1, True, 1, 5)
+                    rptTable.PrintToPrinter(1, True, 0, 0)
                 Else
                     Dim dtPrinter As DataTable
                     dtPrinter = dtGetAllPrintersInstalledOnComputer()
@@ -421,7 +420,7 @@ Partial Public Class PrintCrystalReport
                                 End Try
 
                             End Try
-                            rptTable2.PrintToPrinter(1, True, 1, 5)
+                            rptTable2.PrintToPrinter(1, True, 0, 0)
                             rptTable2.Close()
                             rptTable2.Dispose()
                             GC.Collect()
@@ -493,7 +492,7 @@ Partial Public Class PrintCrystalReport
                     ' Only this print call is wrapped. A failure while printing the single-printer
                     ' added-items ticket is passed on to the caller, as on the other tickets.
                     Try
-                        rptTable.PrintToPrinter(1, True, 1, 5)
+                        rptTable.PrintToPrinter(1, True, 0, 0)
                     Catch ex As Exception
                         Throw
                     End Try
@@ -578,7 +577,7 @@ Partial Public Class PrintCrystalReport
                                 Catch exPrinter As Exception
                                 End Try
                             End Try
-                            rptTable2.PrintToPrinter(1, True, 1, 5)
+                            rptTable2.PrintToPrinter(1, True, 0, 0)
                             rptTable2.Close()
                             rptTable2.Dispose()
                             GC.Collect()
