@@ -31,6 +31,7 @@ Partial Public Class PrintCrystalReport
     Debug.Print(PointNumber.ToString)
 
     dtTax = SalesReportMaker.GetAllInformationAboutTax(CompanyIncludeTax, InvoiceID, "-1", "-1", ":", ":", point_No)
+    If dtTax.Rows.Count = 0 Then Exit Sub
 
       Dim rptst As New ReportDocument
       Dim DIV As New DetailsOfInvoice
@@ -82,8 +83,8 @@ Partial Public Class PrintCrystalReport
     If dtTax.Columns.Contains("QR_Code") Then
                 ColumnQRProcessing(dtTax, InvoiceID)
             End If
-    ' Reads row 0 before the row count is checked below, so an empty dtTax throws here. Taxed and
-    ' untaxed invoices use different layout classes.
+    ' An empty dtTax has returned above, so row 0 is there. Taxed and untaxed invoices use
+    ' different layout classes.
     If dtTax.Rows(0).Item("Comp_UnderTax") = True Then
       If PrintInvoiceLanguage = 1 Then
         If PrintToA4 = False Then
