@@ -81,6 +81,31 @@ Public Class ReportPrintingTests
         fx.InFolder(Sub() PrintCrystalReport.FillTheCrystal_TotalExpenseType(Date.Today.ToShortDateString, Date.Today.ToShortDateString, 1, ":", ":", 0, -1))
         Assert.Contains("Pages: 0-0", File.ReadAllText(Directory.GetFiles(spool).Single()))
     End Sub
+
+    ' Above the daily limit (setting 199) the order receipt takes its number from the counter file.
+    ' A stored count already above the limit, as after the limit was lowered, starts again at 1.
+    <Fact>
+    Public Sub OrderCounterAboveALoweredLimitStartsAgainAtOne()
+        fx.Scalar("INSERT INTO MasterInvoice (Invoice_No, Sell_Date, Sell_Time, Cashier_No, point_No, Branch_No, Company_No, Customer_No, Order_Type_No, Paid_Value, payment_type_No, CompID, BranchID) VALUES (77, CONVERT(Date, SYSDATETIME()), SYSDATETIME(), 1, 1, 1, 1, 1, 1, 4, 1, 1, 1)")
+        fx.Scalar("INSERT INTO SlaveInv (Inv_No, POSNo, BranchNo, Item_Barcode, Unit_Price, Sell_Price, Qty, Ptoducts_Desc, Sub_Cat_ID, IndexRow, CompID) VALUES (77, 1, 1, N'9602', 1, 4, 1, N'Hummus', 1, 1, 1)")
+        Dim ids As New DataTable
+        fx.InFolder(Sub()
+                        Using da As New SqlDataAdapter("SELECT ID FROM SettingsProgram WHERE PointNumber = 1 AND CompID = 1 AND BranchID = 1 ORDER BY ID", POSDataAccess.SharedModule.ConStr(False))
+                            da.Fill(ids)
+                        End Using
+                    End Sub)
+        Dim limit = "UPDATE SettingsProgram SET Status = N'{0}' WHERE ID = " & ids.Rows(199)(0).ToString
+        Dim before = fx.Scalar("SELECT Status FROM SettingsProgram WHERE ID = " & ids.Rows(199)(0).ToString)
+        fx.Scalar(String.Format(limit, 5))
+        File.WriteAllText(Path.Combine(fx.Folder, "InvoiceCount.txt"), "9")
+        Dim spool = NewSpool()
+        Try
+            fx.InFolder(Sub() PrintCrystalReport.PrintOrder_PriceWithoutTDS_Print(True, True, 77, 1, "", False))
+        Finally
+            fx.Scalar(String.Format(limit, before))
+        End Try
+        Assert.Contains("  OrderNumber = 1" & vbLf, File.ReadAllText(Directory.GetFiles(spool).Single()).Replace(vbCrLf, vbLf))
+    End Sub
 End Class
 
 <Collection("WorkingFolder")>
