@@ -256,6 +256,7 @@ Partial Public Class PrintCrystalReport
             End If
 
         Next
+        r.SetDataSource(dt.Tables(0))
 
         Try
             x.PrintOptions.PrinterName = PrinterNameOfReportInSalesReportPage
