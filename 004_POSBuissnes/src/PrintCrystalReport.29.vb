@@ -629,7 +629,7 @@ Partial Public Class PrintCrystalReport
                                     Dim col As ManagementObjectCollection = query.Get()
                                     Dim printer As ManagementObject
                                     For Each printer In col
-                                        report.PrintOptions.PrinterName = printer("name")
+                                        report_Slave2.PrintOptions.PrinterName = printer("name")
                                     Next printer
                                 Catch exp As Exception
                                 End Try
