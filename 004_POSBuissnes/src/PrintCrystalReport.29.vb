@@ -52,9 +52,8 @@ Partial Public Class PrintCrystalReport
                 C = False
                 For I As Integer = 0 To dtInformation.Rows.Count - 1
                     ' Lines are matched by name, ItemName against Product_Desc, not by barcode or
-                    ' id, so two lines with the same name both match. A line whose Quantity is 0
-                    ' matches every removed item, whatever its name.
-                    If dtInformation.Rows(I)("ItemName") = DtInformation_Slave1Delete.Rows(J)("Product_Desc") Or dtInformation.Rows(I)("Quantity") = 0 Then
+                    ' id, so two lines with the same name both match.
+                    If dtInformation.Rows(I)("ItemName") = DtInformation_Slave1Delete.Rows(J)("Product_Desc") Then
                         InvoiceDataAcces.AddNewTempSlaveTable(dtInformation.Rows(I)("SalePrice"), HoldNumber, dtInformation.Rows(I)("Barcode"), dtInformation.Rows(I)("ItemName"), dtInformation.Rows(I)("G_ID"), dtInformation.Rows(I)("Unit_No"), dtInformation.Rows(I)("Quantity"), dtInformation.Rows(I)("Services"), dtInformation.Rows(I)("P_Cost"), dtInformation.Rows(I)("Discount"), dtInformation.Rows(I)("Tax"), True, dtInformation.Rows(I)("Price_Type"), dtInformation.Rows(I)("P_ID"), dtInformation.Rows(I)("NumberOfPrint"), dtInformation.Rows(I)("OldHoldNumber"), dtInformation.Rows(I)("QtyInHold"), I, dtInformation.Rows(I)("isFamilyCombo"), CustomerName, False, MaxId, 3)
                         C = True
                     End If
