@@ -136,7 +136,7 @@ Partial Public Class PrintCrystalReport
                         report.DataDefinition.FormulaFields("lblallcopyrightsreserved").Text = "'" & ChangeReports("lblallcopyrightsreserved") & "'"
                     End If
                     If PrintHoldLanguage = 1 Then
-                        report.SetParameterValue("StatusOfHold", "'" & ChangeReports("ParamStatusOfHold") & "'")
+                        report.SetParameterValue("StatusOfHold", ChangeReports("ParamStatusOfHold"))
                         ' Every parameter the template declares needs a value before printing, or
                         ' Crystal raises a missing-parameter error. So the unused Cancel slot gets
                         ' a single space on new and added tickets.
@@ -236,7 +236,7 @@ Partial Public Class PrintCrystalReport
                                 report1.DataDefinition.FormulaFields("lblallcopyrightsreserved").Text = "'" & ChangeReports("lblallcopyrightsreserved") & "'"
                             End If
                             If PrintHoldLanguage = 1 Then
-                                report1.SetParameterValue("StatusOfHold", "'" & ChangeReports("ParamStatusOfHold") & "'")
+                                report1.SetParameterValue("StatusOfHold", ChangeReports("ParamStatusOfHold"))
                                 report1.SetParameterValue("Cancel", " ")
                             Else
                                 report1.SetParameterValue("StatusOfHold", " جديد ")
@@ -358,8 +358,8 @@ Partial Public Class PrintCrystalReport
                     If PrintHoldLanguage = 1 Then
                         ' Only the removal ticket fills Cancel with real text. The new and added
                         ' tickets leave it as a space.
-                        report.SetParameterValue("StatusOfHold", "'" & ChangeReports("ParamStatusOfHoldDel") & "'")
-                        report.SetParameterValue("Cancel", "'" & ChangeReports("ParamCancel") & "'")
+                        report.SetParameterValue("StatusOfHold", ChangeReports("ParamStatusOfHoldDel"))
+                        report.SetParameterValue("Cancel", ChangeReports("ParamCancel"))
 
                     Else
                         ' These Arabic texts mark the lines as removed from the order and
@@ -442,8 +442,8 @@ Partial Public Class PrintCrystalReport
                                 report1.DataDefinition.FormulaFields("lblallcopyrightsreserved").Text = "'" & ChangeReports("lblallcopyrightsreserved") & "'"
                             End If
                             If PrintHoldLanguage = 1 Then
-                                report1.SetParameterValue("StatusOfHold", "'" & ChangeReports("ParamStatusOfHoldDel") & "'")
-                                report1.SetParameterValue("Cancel", "'" & ChangeReports("ParamCancel") & "'")
+                                report1.SetParameterValue("StatusOfHold", ChangeReports("ParamStatusOfHoldDel"))
+                                report1.SetParameterValue("Cancel", ChangeReports("ParamCancel"))
                             Else
                                 report1.SetParameterValue("StatusOfHold", "*****__ حذف من الطلب__***** ")
                                 report1.SetParameterValue("Cancel", "  الغاء الطلب  ")
@@ -531,7 +531,7 @@ Partial Public Class PrintCrystalReport
                     If PrintHoldLanguage = 1 Then
                         ' This is the added-items status, ParamStatusOfHoldAdd. Cancel stays a
                         ' space as on the new-items ticket.
-                        report.SetParameterValue("StatusOfHold", "'" & ChangeReports("ParamStatusOfHoldAdd") & "'")
+                        report.SetParameterValue("StatusOfHold", ChangeReports("ParamStatusOfHoldAdd"))
                         report.SetParameterValue("Cancel", " ")
 
                     Else
@@ -610,7 +610,7 @@ Partial Public Class PrintCrystalReport
                                 report_Slave2.DataDefinition.FormulaFields("lblallcopyrightsreserved").Text = "'" & ChangeReports("lblallcopyrightsreserved") & "'"
                             End If
                             If PrintHoldLanguage = 1 Then
-                                report_Slave2.SetParameterValue("StatusOfHold", "'" & ChangeReports("ParamStatusOfHoldAdd") & "'")
+                                report_Slave2.SetParameterValue("StatusOfHold", ChangeReports("ParamStatusOfHoldAdd"))
                                 report_Slave2.SetParameterValue("Cancel", " ")
 
                             Else
