@@ -666,7 +666,7 @@ Partial Public Class PrintCrystalReport
                                     End If
 
                                     PrintInv.SetParameterValue("OrderNumber", nCurrentOrderNumber)
-                                    PrintInv.SetParameterValue("PrinterName", dtAll_SubCategory.Rows(i)("Sub_Cat_Printer").ToString())
+                                    PrintInv.SetParameterValue("PrinterName", dtAll_SubCategory.Rows(i)("Secondary_Printer").ToString())
                                     If SharedModule.OrderNumberingMethod = 0 And nTableNumber <> -1 Then
                                         If SharedModule.PrintOrderWithTDSLanguage = 1 Then
                                             PrintInv.SetParameterValue("ShortNameOfTheNumbering", "Table #:")
