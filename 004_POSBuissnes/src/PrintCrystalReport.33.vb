@@ -234,6 +234,7 @@ Partial Public Class PrintCrystalReport
                             Try
                                 reportHold.PrintOptions.PrinterName = dtPrinterNames.Rows(i)("PrinterNameTex")
                             Catch ex As Exception
+                                Dim Found As Boolean = False
 
                                 Try
                                     Dim PrinterName As String = dtPrinterNames.Rows(i)("PrinterNameTex")
@@ -244,20 +245,24 @@ Partial Public Class PrintCrystalReport
 
                                     For Each printer As ManagementObject In coll
                                         reportHold.PrintOptions.PrinterName = printer("name")
+                                        Found = True
                                     Next
                                 Catch
                                 End Try
-                                Try
-                                    Dim searcher1 As New ManagementObjectSearcher(
-                                                      "Select * from Win32_Printer where name like '%" & PrintInvoicePrinterNameWithOutTDS.Replace("\", "\\").Replace("'", "\'") & "%'")
+                                ' The invoice printer is searched only when no kitchen printer was found.
+                                If Not Found Then
+                                    Try
+                                        Dim searcher1 As New ManagementObjectSearcher(
+                                                          "Select * from Win32_Printer where name like '%" & PrintInvoicePrinterNameWithOutTDS.Replace("\", "\\").Replace("'", "\'") & "%'")
 
-                                    Dim coll As ManagementObjectCollection = searcher1.Get()
+                                        Dim coll As ManagementObjectCollection = searcher1.Get()
 
-                                    For Each printer As ManagementObject In coll
-                                        report.PrintOptions.PrinterName = printer("name")
-                                    Next
-                                Catch
-                                End Try
+                                        For Each printer As ManagementObject In coll
+                                            reportHold.PrintOptions.PrinterName = printer("name")
+                                        Next
+                                    Catch
+                                    End Try
+                                End If
                             End Try
                             ' Each per-printer document is printed, closed and disposed before the
                             ' next printer is handled. At most one of them is open at a time
@@ -508,7 +513,7 @@ Partial Public Class PrintCrystalReport
                                     Dim coll As ManagementObjectCollection = searcher1.Get()
 
                                     For Each printer As ManagementObject In coll
-                                        report.PrintOptions.PrinterName = printer("name")
+                                        reportHold.PrintOptions.PrinterName = printer("name")
                                     Next
                                 Catch
                                 End Try
