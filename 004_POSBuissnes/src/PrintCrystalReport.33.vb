@@ -53,9 +53,7 @@ Partial Public Class PrintCrystalReport
                 IsAddAndDelete = False
                 For k As Integer = 0 To dtInformation.Rows.Count - 1
                     ' Items are matched by name, so two grid lines with the same name both match.
-                    ' A grid row with Quantity 0 matches every deleted item and is written once
-                    ' per deleted row.
-                    If dtInformation.Rows(k)("ItemName") = dtDeleteItem.Rows(i)("Product_Desc") Or dtInformation.Rows(k)("Quantity") = 0 Then
+                    If dtInformation.Rows(k)("ItemName") = dtDeleteItem.Rows(i)("Product_Desc") Then
                         ' The delete block passes 3 where the add block passes 2, which keeps the
                         ' two kinds of change apart in the temp table.
                         InvoiceDataAcces.AddNewTempSlaveWaterTable(dtInformation.Rows(k)("SalePrice"), HoldNumber, dtInformation.Rows(k)("Barcode"), dtInformation.Rows(k)("ItemName"),
