@@ -295,8 +295,8 @@ Partial Public Class PrintCrystalReport
                                 End Try
 
                             End Try
-                            ' One collated copy of pages 1 to 5.
-                            rpt2.PrintToPrinter(1, True, 1, 5)
+                            ' One collated copy of all pages.
+                            rpt2.PrintToPrinter(1, True, 0, 0)
                             rpt2.Close()
                             rpt2.Dispose()
                             GC.Collect()
@@ -367,7 +367,7 @@ Partial Public Class PrintCrystalReport
                         rpt.SetParameterValue("CaptionType", LetterInTheHoldBuissnes)
                     End If
 
-                    rpt.PrintToPrinter(1, True, 1, 5)
+                    rpt.PrintToPrinter(1, True, 0, 0)
                 Else
                     'Here Multi Printer No
                     Dim PrintersName As DataTable = dtGetAllPrintersInstalledOnComputer()
@@ -432,7 +432,7 @@ Partial Public Class PrintCrystalReport
                                 Catch ex2 As Exception
                                 End Try
                             End Try
-                            rpt2.PrintToPrinter(1, True, 1, 5)
+                            rpt2.PrintToPrinter(1, True, 0, 0)
                             rpt2.Close()
                             rpt2.Dispose()
                             GC.Collect()
@@ -499,7 +499,7 @@ Partial Public Class PrintCrystalReport
                     End If
 
 
-                    rpt.PrintToPrinter(1, True, 1, 5)
+                    rpt.PrintToPrinter(1, True, 0, 0)
                 Else
                     'Here Multi Printer No
                     Dim PrintersName As DataTable = dtGetAllPrintersInstalledOnComputer()
@@ -583,7 +583,7 @@ Partial Public Class PrintCrystalReport
                                 Catch ex2 As Exception
                                 End Try
                             End Try
-                            rpt2.PrintToPrinter(1, True, 1, 5)
+                            rpt2.PrintToPrinter(1, True, 0, 0)
                             rpt2.Close()
                             rpt2.Dispose()
                             GC.Collect()
