@@ -211,6 +211,7 @@ Partial Public Class PrintCrystalReport
                             Try
                                 CGrid1.PrintOptions.PrinterName = dtPrinter.Rows(iPrinter)("PrinterNameTex")
                             Catch ex As Exception
+                                Dim Found As Boolean = False
                                 Try
                                     Dim PrinterName As String = dtPrinter.Rows(iPrinter)("PrinterNameTex")
                                     Dim sqlSelect2 = "Select * from Win32_Printer where name like '%" & Replace(Replace(PrinterName, "\", "\\"), "'", "\'") & "%'"
@@ -218,22 +219,25 @@ Partial Public Class PrintCrystalReport
                                     Dim coll2 As System.Management.ManagementObjectCollection = searcher2.Get()
                                     For Each printer As System.Management.ManagementObject In coll2
                                         CGrid1.PrintOptions.PrinterName = printer("name")
+                                        Found = True
                                     Next
                                 Catch ex2 As Exception
 
                                 End Try
-                                Try
-                                    ' This second search runs even after the first one matched, so
-                                    ' a match on PrintInvoicePrinterNameWithOutTDS overrides it.
-                                    Dim sqlSelect2 = "Select * from Win32_Printer where name like '%" & Replace(Replace(PrintInvoicePrinterNameWithOutTDS, "\", "\\"), "'", "\'") & "%'"
-                                    Dim searcher2 As System.Management.ManagementObjectSearcher = New System.Management.ManagementObjectSearcher(sqlSelect2)
-                                    Dim coll2 As System.Management.ManagementObjectCollection = searcher2.Get()
-                                    For Each printer As System.Management.ManagementObject In coll2
-                                        rd.PrintOptions.PrinterName = printer("name")
-                                    Next
-                                Catch ex2 As Exception
+                                If Not Found Then
+                                    Try
+                                        ' This second search runs only when the first one found no
+                                        ' printer; a match on PrintInvoicePrinterNameWithOutTDS is used.
+                                        Dim sqlSelect2 = "Select * from Win32_Printer where name like '%" & Replace(Replace(PrintInvoicePrinterNameWithOutTDS, "\", "\\"), "'", "\'") & "%'"
+                                        Dim searcher2 As System.Management.ManagementObjectSearcher = New System.Management.ManagementObjectSearcher(sqlSelect2)
+                                        Dim coll2 As System.Management.ManagementObjectCollection = searcher2.Get()
+                                        For Each printer As System.Management.ManagementObject In coll2
+                                            CGrid1.PrintOptions.PrinterName = printer("name")
+                                        Next
+                                    Catch ex2 As Exception
 
-                                End Try
+                                    End Try
+                                End If
                             End Try
                             ' Each per-printer report is closed and disposed right after printing,
                             ' so no report stays open while the loop moves to the next printer.
@@ -372,7 +376,7 @@ Partial Public Class PrintCrystalReport
                                     Dim searcher2 As System.Management.ManagementObjectSearcher = New System.Management.ManagementObjectSearcher(sqlSelect2)
                                     Dim coll2 As System.Management.ManagementObjectCollection = searcher2.Get()
                                     For Each printer As System.Management.ManagementObject In coll2
-                                        rd.PrintOptions.PrinterName = printer("name")
+                                        CGrid1.PrintOptions.PrinterName = printer("name")
                                     Next
                                 Catch ex2 As Exception
 
@@ -499,7 +503,7 @@ Partial Public Class PrintCrystalReport
                                     Dim searcher2 As System.Management.ManagementObjectSearcher = New System.Management.ManagementObjectSearcher(sqlSelect2)
                                     Dim coll2 As System.Management.ManagementObjectCollection = searcher2.Get()
                                     For Each printer As System.Management.ManagementObject In coll2
-                                        rd.PrintOptions.PrinterName = printer("name")
+                                        CGrid1.PrintOptions.PrinterName = printer("name")
                                     Next
                                 Catch ex2 As Exception
 
@@ -532,7 +536,7 @@ Partial Public Class PrintCrystalReport
                                     Dim searcher2 As System.Management.ManagementObjectSearcher = New System.Management.ManagementObjectSearcher(sqlSelect2)
                                     Dim coll2 As System.Management.ManagementObjectCollection = searcher2.Get()
                                     For Each printer As System.Management.ManagementObject In coll2
-                                        rd.PrintOptions.PrinterName = printer("name")
+                                        CGrid1.PrintOptions.PrinterName = printer("name")
                                     Next
                                 Catch ex2 As Exception
 
