@@ -262,6 +262,7 @@ Partial Public Class PrintCrystalReport
                                 ' only the fallback when it is rejected.
                                 cReportDocument.PrintOptions.PrinterName = PrintersData.Rows(jj)("PrinterNameTex")
                             Catch ex As Exception
+                                Dim Found As Boolean = False
                                 Try
                                     Dim nameOfPrinter As String = PrintersData.Rows(jj)("PrinterNameTex")
                                     Dim oMs As New ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & Replace(Replace(nameOfPrinter, "\", "\\"), "'", "\'") & "%'")
@@ -269,21 +270,25 @@ Partial Public Class PrintCrystalReport
                                     Dim oReturn As ManagementObject
                                     For Each oReturn In oReturnCollection
                                         cReportDocument.PrintOptions.PrinterName = oReturn("name")
+                                        Found = True
                                     Next
                                 Catch ex1 As Exception
 
                                 End Try
 
-                                Try
-                                    Dim oMs As New ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & Replace(Replace(SharedModule.PrintInvoicePrinterNameWithOutTDS, "\", "\\"), "'", "\'") & "%'")
-                                    Dim oReturnCollection As ManagementObjectCollection = oMs.Get()
-                                    Dim oReturn As ManagementObject
-                                    For Each oReturn In oReturnCollection
-                                        crReportDocument.PrintOptions.PrinterName = oReturn("name")
-                                    Next
-                                Catch ex1 As Exception
+                                ' The invoice printer is searched only when no kitchen printer was found.
+                                If Not Found Then
+                                    Try
+                                        Dim oMs As New ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & Replace(Replace(SharedModule.PrintInvoicePrinterNameWithOutTDS, "\", "\\"), "'", "\'") & "%'")
+                                        Dim oReturnCollection As ManagementObjectCollection = oMs.Get()
+                                        Dim oReturn As ManagementObject
+                                        For Each oReturn In oReturnCollection
+                                            cReportDocument.PrintOptions.PrinterName = oReturn("name")
+                                        Next
+                                    Catch ex1 As Exception
 
-                                End Try
+                                    End Try
+                                End If
 
                             End Try
 
@@ -546,7 +551,7 @@ Partial Public Class PrintCrystalReport
                                     Dim oReturnCollection As ManagementObjectCollection = oMs.Get()
                                     Dim oReturn As ManagementObject
                                     For Each oReturn In oReturnCollection
-                                        crReportDocument.PrintOptions.PrinterName = oReturn("name")
+                                        cReportDocument.PrintOptions.PrinterName = oReturn("name")
                                     Next
                                 Catch ex1 As Exception
 
