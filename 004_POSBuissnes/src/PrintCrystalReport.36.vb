@@ -61,10 +61,8 @@ Partial Public Class PrintCrystalReport
             For dd As Integer = 0 To dtsyaraa.Rows.Count - 1
                 IsKanAdded = False
                 For kn As Integer = 0 To dtInformation.Rows.Count - 1
-                    ' Or evaluates both sides on every pass. A current line is recorded when its
-                    ' name equals the cancelled description. A current line with zero quantity is
-                    ' recorded once for every cancelled row.
-                    If dtInformation.Rows(kn)("ItemName") = dtsyaraa.Rows(dd)("Product_Desc") Or dtInformation.Rows(kn)("Quantity") = 0 Then
+                    ' A current line is recorded when its name equals the cancelled description.
+                    If dtInformation.Rows(kn)("ItemName") = dtsyaraa.Rows(dd)("Product_Desc") Then
                         POSDataAccess.InvoiceDataAcces.AddNewDTempSlaveTable(dtInformation.Rows(kn)("SalePrice"), HoldNumber,
                                                               dtInformation.Rows(kn)("Barcode"), dtInformation.Rows(kn)("ItemName"),
                                                               dtInformation.Rows(kn)("G_ID"), dtInformation.Rows(kn)("Unit_No"),
