@@ -203,23 +203,28 @@ Partial Public Class PrintCrystalReport
                             Try
                                 crystalReport.PrintOptions.PrinterName = dtAllPrinters.Rows(myPrinter)("PrinterNameTex")
                             Catch ex As Exception
+                                Dim Found As Boolean = False
                                 Try
                                     Dim PrinterName As String = dtAllPrinters.Rows(myPrinter)("PrinterNameTex")
                                     Dim query = New Management.ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & Replace(Replace(PrinterName, "\", "\\"), "'", "\'") & "%'")
                                     Dim coll As Management.ManagementObjectCollection = query.[Get]
                                     For Each printer As Management.ManagementObject In coll
-                                        cryRpt1.PrintOptions.PrinterName = printer("name")
+                                        crystalReport.PrintOptions.PrinterName = printer("name")
+                                        Found = True
                                     Next
                                 Catch exP As Exception
                                 End Try
-                                Try
-                                    Dim query = New Management.ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & Replace(Replace(PrintInvoicePrinterNameWithOutTDS, "\", "\\"), "'", "\'") & "%'")
-                                    Dim coll As Management.ManagementObjectCollection = query.[Get]
-                                    For Each printer As Management.ManagementObject In coll
-                                        cryRpt1.PrintOptions.PrinterName = printer("name")
-                                    Next
-                                Catch exP As Exception
-                                End Try
+                                ' The invoice printer is searched only when no kitchen printer was found.
+                                If Not Found Then
+                                    Try
+                                        Dim query = New Management.ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & Replace(Replace(PrintInvoicePrinterNameWithOutTDS, "\", "\\"), "'", "\'") & "%'")
+                                        Dim coll As Management.ManagementObjectCollection = query.[Get]
+                                        For Each printer As Management.ManagementObject In coll
+                                            crystalReport.PrintOptions.PrinterName = printer("name")
+                                        Next
+                                    Catch exP As Exception
+                                    End Try
+                                End If
 
                             End Try
                             crystalReport.PrintToPrinter(1, True, 1, 5)
@@ -445,7 +450,7 @@ Partial Public Class PrintCrystalReport
                                     Dim query = New Management.ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & Replace(Replace(PrintHoldPrinterName, "\", "\\"), "'", "\'") & "%'")
                                     Dim coll As Management.ManagementObjectCollection = query.[Get]
                                     For Each printer As Management.ManagementObject In coll
-                                        cryRpt1.PrintOptions.PrinterName = printer("name")
+                                        crystalReport.PrintOptions.PrinterName = printer("name")
                                     Next
                                 Catch exP As Exception
                                 End Try
@@ -469,7 +474,7 @@ Partial Public Class PrintCrystalReport
                                     Dim query = New Management.ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & Replace(Replace(PrinterName, "\", "\\"), "'", "\'") & "%'")
                                     Dim coll As Management.ManagementObjectCollection = query.[Get]
                                     For Each printer As Management.ManagementObject In coll
-                                        cryRpt1.PrintOptions.PrinterName = printer("name")
+                                        crystalReport.PrintOptions.PrinterName = printer("name")
                                     Next
                                 Catch exP As Exception
                                 End Try
