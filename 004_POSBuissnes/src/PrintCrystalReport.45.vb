@@ -36,6 +36,7 @@ Partial Public Class PrintCrystalReport
             ' and added rows with 2.
             Dim New_OrderNo As Integer = Invoice.GetMaxOrderNo(HoldNumber)
             For i1 = 0 To (dtGetItemDeleteOfHoldEdit.Rows.Count - 1)
+                HasMOficationInTheOrder = False
                 For i3 = 0 To dtInformation.Rows.Count - 1
                     ' A row is saved when its item name equals the deleted item's Product_Desc, or
                     ' whenever its quantity is zero. Because Or evaluates both sides, a
