@@ -38,10 +38,8 @@ Partial Public Class PrintCrystalReport
             For i1 = 0 To (dtGetItemDeleteOfHoldEdit.Rows.Count - 1)
                 HasMOficationInTheOrder = False
                 For i3 = 0 To dtInformation.Rows.Count - 1
-                    ' A row is saved when its item name equals the deleted item's Product_Desc, or
-                    ' whenever its quantity is zero. Because Or evaluates both sides, a
-                    ' zero-quantity row is saved once for every deleted item.
-                    If (dtInformation.Rows(i3)("ItemName") = dtGetItemDeleteOfHoldEdit.Rows(i1)("Product_Desc") Or dtInformation.Rows(i3)("Quantity") = 0) Then
+                    ' A row is saved when its item name equals the deleted item's Product_Desc.
+                    If (dtInformation.Rows(i3)("ItemName") = dtGetItemDeleteOfHoldEdit.Rows(i1)("Product_Desc")) Then
                         InvoiceDataAcces.AddNewTempSlaveTable(dtInformation.Rows(i3)("SalePrice"), HoldNumber, dtInformation.Rows(i3)("Barcode"), dtInformation.Rows(i3)("ItemName"), dtInformation.Rows(i3)("G_ID"), dtInformation.Rows(i3)("Unit_No"), dtInformation.Rows(i3)("Quantity"), dtInformation.Rows(i3)("Services"), dtInformation.Rows(i3)("P_Cost"), dtInformation.Rows(i3)("Discount"), dtInformation.Rows(i3)("Tax"), True, dtInformation.Rows(i3)("Price_Type"), dtInformation.Rows(i3)("P_ID"), dtInformation.Rows(i3)("NumberOfPrint"), dtInformation.Rows(i3)("OldHoldNumber"), dtInformation.Rows(i3)("QtyInHold"), i3, dtInformation.Rows(i3)("isFamilyCombo"), CustomerName, False, New_OrderNo, 3)
                         HasMOficationInTheOrder = True
 
