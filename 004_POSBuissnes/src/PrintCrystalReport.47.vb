@@ -227,9 +227,9 @@ ByVal CalDelValWithSalesReport As Object, ByVal CalDelCostWithSalesReport As Obj
 
         ' -1 means all cashiers. PointNumber uses -1 the same way below.
         If CasherID <> -1 Then
-            crReportDocument.SetParameterValue("Cashier", "'" & ChangeReports("lblCashier") & "'" & "  " & Cashier_Name)
+            crReportDocument.SetParameterValue("Cashier", ChangeReports("lblCashier") & "  " & Cashier_Name)
         Else
-            crReportDocument.SetParameterValue("Cashier", "'" & ChangeReports("lblCashierAllUser") & "'")
+            crReportDocument.SetParameterValue("Cashier", ChangeReports("lblCashierAllUser"))
         End If
 
         ' A bare ":" means no time was entered, so the report starts at 00:00.
@@ -258,7 +258,7 @@ ByVal CalDelValWithSalesReport As Object, ByVal CalDelCostWithSalesReport As Obj
             crReportDocument.SetParameterValue("PointNumber", PointNumber)
         Else
             If LanguageOfReportInSalesReportPage = 1 Then
-                crReportDocument.SetParameterValue("PointNumber", "'" & ChangeReports("lblPointNumber") & "'")
+                crReportDocument.SetParameterValue("PointNumber", ChangeReports("lblPointNumber"))
             Else
                 crReportDocument.SetParameterValue("PointNumber", "جميع نقاط البيع")
             End If
