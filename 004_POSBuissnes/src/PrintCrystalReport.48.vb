@@ -270,9 +270,9 @@ Partial Public Class PrintCrystalReport
 
         ' A CasherID of -1 means all cashiers, and the generic label is shown instead of a name.
         If CasherID <> -1 Then
-            objectReportDocument.SetParameterValue("Cashier", "'" & ChangeReports("lblCashier") & "'" & "  " & Cashier_Name)
+            objectReportDocument.SetParameterValue("Cashier", ChangeReports("lblCashier") & "  " & Cashier_Name)
         Else
-            objectReportDocument.SetParameterValue("Cashier", "'" & ChangeReports("lblCashierAllUser") & "'")
+            objectReportDocument.SetParameterValue("Cashier", ChangeReports("lblCashierAllUser"))
         End If
         ' A time whose trimmed text is just ":" is treated as unset, and the range starts at
         ' 00:00.
@@ -300,7 +300,7 @@ Partial Public Class PrintCrystalReport
             objectReportDocument.SetParameterValue("PointNumber", PointNumber)
         Else
             If LanguageOfReportInSalesReportPage = 1 Then
-                objectReportDocument.SetParameterValue("PointNumber", "'" & ChangeReports("lblPointNumber") & "'")
+                objectReportDocument.SetParameterValue("PointNumber", ChangeReports("lblPointNumber"))
             Else
                 objectReportDocument.SetParameterValue("PointNumber", "جميع نقاط البيع")
             End If
