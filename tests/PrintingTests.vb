@@ -106,6 +106,34 @@ Public Class ReportPrintingTests
         End Try
         Assert.Contains("  OrderNumber = 1" & vbLf, File.ReadAllText(Directory.GetFiles(spool).Single()).Replace(vbCrLf, vbLf))
     End Sub
+
+    ' A line added to a printed hold of a timed table goes, with one ticket per kitchen printer,
+    ' on the ticket of the printer that its group is routed to (PrintHoldCrystalReporAutoRepairt).
+    <Fact>
+    Public Sub AddedHoldLineIsOnItsKitchenPrinterTicketForATimedTable()
+        fx.Scalar("INSERT INTO SubCategories (Sub_Cat_ID, Sub_Cat_ADesc, Sub_Cat_EDesc, Sub_Cat_Printer, CompID, BranchID) VALUES (97, N'Grill', N'Grill', N'POS', 1, 1)")
+        fx.Scalar("INSERT INTO SlaveTable (Table_No, Ptoducts_Desc, Sub_Cat_ID, Qty, NumberOfPrint, CompID, BranchID) VALUES (97, N'Shish', 97, 2, 1, 1, 1)")
+        Dim lines As New DataTable
+        For Each c In {"ItemName", "Quantity", "QtyInHold", "NumberOfPrint", "IndexRow", "SalePrice", "Barcode", "G_ID", "Unit_No", "Services", "P_Cost", "Discount", "Tax", "Price_Type", "P_ID", "OldHoldNumber", "isFamilyCombo"}
+            lines.Columns.Add(c, GetType(Object))
+        Next
+        lines.Rows.Add("Shish", 2, DBNull.Value, 1, 0, 4.5, "9701", 97, 1, 0, 1, 0, 0, 1, 9701, 0, False)
+        Dim settings = GetType(PrintCrystalReport).Assembly.GetType("POSBuissnes.SharedModule")
+        Dim hold = settings.GetProperty("PrintHold"), kind = settings.GetProperty("PrintTypeOfKitchenPrinterName")
+        Dim was = {hold.GetValue(Nothing), kind.GetValue(Nothing)}
+        Dim spool = NewSpool()
+        Try
+            hold.SetValue(Nothing, 1)
+            kind.SetValue(Nothing, 0)
+            PrintCrystalReport.SetTheParameterForInternalCrystalReportsWithTime("", "", "", 5)
+            fx.InFolder(Sub() PrintCrystalReport.PrintHoldCrystalReporAutoRepairt(lines, 97, "", 1, "T", ""))
+        Finally
+            hold.SetValue(Nothing, was(0))
+            kind.SetValue(Nothing, was(1))
+            PrintCrystalReport.SetTheParameterForInternalCrystalReportsWithTime("", "", "", -1)
+        End Try
+        Assert.Contains("Shish", File.ReadAllText(Directory.GetFiles(spool).Single()))
+    End Sub
 End Class
 
 <Collection("WorkingFolder")>
