@@ -71,6 +71,28 @@ Public Class POSBuissnesTests
                     End Sub)
     End Sub
 
+    <Fact>
+    Public Sub EditedDeliveryInvoiceKeepsItsChange()
+        fx.InFolder(Sub()
+                        Dim inv As New Invoice With {.iCompany_No = 1, .iBranch_No = 1, .iCashier_No = 1}
+                        Assert.Equal(1, inv.AddNew_SalveInv(Lines({"4001", "Tea", 2, 5}), 1, 0, "", 0, 1, "", "", "0", "0", "0", 0, "", 0, 1, 100000, 0, "", "", "",
+                                                            False, "0", False, iPaymenttype:=1, OBranchNo:=1))
+                        ' As the sales screen edits it: total 13 with delivery 3, 20 paid, change 7.
+                        Dim edited = Lines({"4001", "Tea", 2, 5})
+                        For Each c In {"TaxV", "ServicesV", "DiscountV"}
+                            edited.Columns.Add(c, GetType(Double))
+                            edited.Rows(0)(c) = 0
+                        Next
+                        Dim before As New DataTable()
+                        before.Columns.Add("Barcode")
+                        before.Columns.Add("Qty", GetType(Double))
+                        before.Rows.Add("4001", 2)
+                        Dim edit As New Invoice With {.iCompany_No = 1, .iBranch_No = 1, .iCashier_No = 1, .iPaid_Value = 13, .iPayment_Value = 7}
+                        Assert.Equal(1, edit.Update_SalveInv(inv.iInv_No, edited, 1, 3, "", 0, 1, "", "", "0", "0", "0", 0, "", 0, before, 1, 1, "0", False))
+                        Assert.Equal(7, CDbl(Invoice.GetInvoiceMasterInformationByInvNO(inv.iInv_No, 1, 1).Rows(0)("Payment_Value")), 2)
+                    End Sub)
+    End Sub
+
     ' The licence check reads this point's row of AuthorityToUseTheProgram.
     Private Sub LicenceRow(values As String)
         Exec("DELETE FROM AuthorityToUseTheProgram; DELETE FROM Points_Informations; INSERT INTO Points_Informations (Point_ID) VALUES (1);" &
