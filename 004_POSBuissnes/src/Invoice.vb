@@ -61,7 +61,7 @@ Public Class Invoice
     Private _iItem_Cost As Double
     Private _iDiscount_Per As Double
     Private _iTax_Per As Double
-    Private _iserial As Boolean
+    Private _iserial As Double
     Private oInvoiceDataAcces As InvoiceDataAcces
     Private oChangeQuantityDataAcces As ChangeQuantityDataAcces
     Private dtRelatedMaterialOfProduct As New DataTable
