@@ -39,7 +39,7 @@ Public Class PreSalesInvoice
     Private _iItem_Cost As Double
     Private _iDiscount_Per As Double
     Private _iTax_Per As Double
-    Private _iserial As Boolean
+    Private _iserial As Double
     Private _iNumberOfPrint As Integer
     Private _iOldHoldNumber As Double
     Private _iQtyInHold As Double
