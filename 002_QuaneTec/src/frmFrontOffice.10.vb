@@ -392,7 +392,7 @@ Partial Public Class frmFrontOffice
                 If EditInvoiceNo Then
                     If oInvoice.Update_SalveInv(EditInvoiceNo, dtsAllTable.Tables(0), StoreNo, ParDeliveryValue, oInvoice.iGift_Card_No, oInvoice.iPaid_Value, PointNumber,
                    CardType, CustomerCardNo, CustomerPointCount, CustomerPointPayed, ReturnPointValue, WaterID, sCustomerCarNumber,
-                   Val(tbCurrentOdometer.Text), DtUpdate, CompID, LocalBranchNo, Delevry, dSubTotalMoney.ToString(FormatDecimals), AutoPointCust, changeValQty) = 1 Then
+                   Val(tbCurrentOdometer.Text), DtUpdate, CompID, LocalBranchNo, dSubTotalMoney.ToString(FormatDecimals), AutoPointCust, Delevry, changeValQty) = 1 Then
                         PostInvoiceUpdateProcedures()
                         Exit Sub
                     End If
