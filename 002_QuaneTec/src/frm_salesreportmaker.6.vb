@@ -325,10 +325,12 @@ Partial Public Class frm_salesreportmaker
             Me.FilldataSlaveReturnProducts(0, 0)
         End If
         If dtResults.Rows.Count > 0 Then
+            Dim RetTotal As Double = Val(lblRetTotal.Text)
             For index = 0 To dtResults.Rows.Count - 1
-                ' The total is rebuilt by adding each invoice to the label's current value, e.g. 0
-                ' + 25.5 + 10 shows 35.50.
-                lblRetTotal.Text = (Val(lblRetTotal.Text) + Val(dtResults.Rows(index).Item("TotalRetInv").ToString)).ToString(FormatDecimals)
+                ' The total is kept as a number, adding each invoice, e.g. 0 + 25.5 + 10 shows
+                ' 35.50.
+                RetTotal += IIf(IsDBNull(dtResults.Rows(index).Item("TotalRetInv")), 0, dtResults.Rows(index).Item("TotalRetInv"))
+                lblRetTotal.Text = RetTotal.ToString(FormatDecimals)
             Next
             Me.lblTotalReturnProducts.Text = dtResults.Rows.Count
             If dtResults.Rows.Count = 0 Then
