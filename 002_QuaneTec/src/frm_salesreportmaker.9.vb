@@ -40,12 +40,18 @@ Partial Public Class frm_salesreportmaker
                             Else
                                 dtpEndDate.Value = dtpStartDate.Value
                             End If
+                        Else
+                            mtbStartTime.Text = StartTime
+                            mtbEndTime.Text = EndTime
                         End If
                     Catch ex As Exception
+                        Dim msg As New frm_Msg(ex.Message, False, 0)
+                        msg.ShowDialog()
+                        Exit Sub
                     End Try
                     Try
-                        ' If the shift lookup failed or returned no rows, Rows(0) throws here, and
-                        ' the empty Catch leaves the start time as it was.
+                        ' If the shift lookup returned no rows, Rows(0) throws here, and the empty
+                        ' Catch leaves the start time at StartTime.
                         DTFirstLogIn = UserInOut.GetFirstUserIn(CObj(dtpStartDate.Value), CObj(DTShift.Rows(0)("EndShift").ToString)).Tables(0)
                         If DTFirstLogIn.Rows.Count > 0 Then
                             ' Substring(11, 5) assumes the value prints as a 10-character date, a
