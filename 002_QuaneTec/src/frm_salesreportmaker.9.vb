@@ -199,9 +199,8 @@ Partial Public Class frm_salesreportmaker
                     Rpt.PrintOptions.PrinterName = arrSetting(56)
                     Catch ex As Exception
                     End Try
-                    ' Prints one collated copy of pages 1 to 5 only, so pages after 5 are not
-                    ' printed.
-                    Rpt.PrintToPrinter(1, True, 1, 5)
+                    ' Prints one collated copy of every page.
+                    Rpt.PrintToPrinter(1, True, 0, 0)
                     Rpt.Close()
                     Rpt.Dispose()
                 Case DialogResult.No
