@@ -185,7 +185,7 @@ Partial Public Class frm_salesreportmaker
                     Dim dt As New DataTable
                     dt = SalesReportMaker.SalesReport(dtpStartDate.Value.ToShortDateString, dtpEndDate.Value.ToShortDateString, mtbStartTime.Text.Trim, mtbEndTime.Text.Trim)
 
-                    Dim Rpt As New ReportDocument
+                    Dim Rpt As ReportDocument
                     Dim TotalSalesByDay As New TotalSalesByDayArabic
                     Dim TotalSalesByDayEn As New TotalSalesByDay
                     If InterfaceLanguage = InterfaceArabic Then
@@ -200,9 +200,14 @@ Partial Public Class frm_salesreportmaker
                     Catch ex As Exception
                     End Try
                     ' Prints one collated copy of every page.
-                    Rpt.PrintToPrinter(1, True, 0, 0)
-                    Rpt.Close()
-                    Rpt.Dispose()
+                    Try
+                        Rpt.PrintToPrinter(1, True, 0, 0)
+                    Finally
+                        TotalSalesByDay.Close()
+                        TotalSalesByDay.Dispose()
+                        TotalSalesByDayEn.Close()
+                        TotalSalesByDayEn.Dispose()
+                    End Try
                 Case DialogResult.No
                     Dim report As New frmCrystal_ReportsViewer
                     Dim dt As New DataTable
