@@ -225,6 +225,8 @@ Partial Public Class frm_salesreportmaker
                     AllowToClick = Not AllowToClick
             End Select
         Catch ex As Exception
+            Dim msg As New frm_Msg(ex.Message, False, 0)
+            msg.ShowDialog()
         End Try
 
     End Sub
