@@ -234,54 +234,53 @@ Partial Public Class frm_salesreportmaker
     Private Sub btnSalesByDate_Click(sender As Object, e As EventArgs) Handles btn_SalesByDate.Click
         Dim xlApp As New Microsoft.Office.Interop.Excel.Application()
         Dim xlWorkBook As Microsoft.Office.Interop.Excel.Workbook = xlApp.Workbooks.Add()
-        Dim xlWorkSheet As Microsoft.Office.Interop.Excel.Worksheet = xlWorkBook.ActiveSheet
-        xlWorkSheet.DisplayRightToLeft = True
-        Dim dt As DataTable
-        dt = SalesReportUI.GetSalesByDate(dtpStartDate.Value.ToShortDateString, dtpEndDate.Value.ToShortDateString)
+        Try
+            Dim xlWorkSheet As Microsoft.Office.Interop.Excel.Worksheet = xlWorkBook.ActiveSheet
+            xlWorkSheet.DisplayRightToLeft = True
+            Dim dt As DataTable
+            dt = SalesReportUI.GetSalesByDate(dtpStartDate.Value.ToShortDateString, dtpEndDate.Value.ToShortDateString)
 
-        Dim rs As DataRow
-        Dim col As DataColumn
-        Dim intColumns As Integer = 0
-        Dim intRows As Integer = 0
-        Dim filename As String
-        For Each col In dt.Columns
-            intColumns = intColumns + 1
-            xlApp.Cells(1, intColumns) = col.ColumnName
-        Next
-        ' Formats column 1 as a date, which assumes the first column of GetSalesByDate is the
-        ' date.
-        xlApp.Columns(1).NumberFormat = "dd/MM/yyyy"
-        For Each rs In dt.Rows
-            intRows = intRows + 1
-            intColumns = 0
+            Dim rs As DataRow
+            Dim col As DataColumn
+            Dim intColumns As Integer = 0
+            Dim intRows As Integer = 0
+            Dim filename As String
             For Each col In dt.Columns
                 intColumns = intColumns + 1
-                ' Row 1 holds the column names, so data row n goes to sheet row n + 1.
-                xlApp.Cells(intRows + 1, intColumns) = rs(col.ColumnName)
+                xlApp.Cells(1, intColumns) = col.ColumnName
             Next
-        Next
+            ' Formats column 1 as a date, which assumes the first column of GetSalesByDate is the
+            ' date.
+            xlApp.Columns(1).NumberFormat = "dd/MM/yyyy"
+            For Each rs In dt.Rows
+                intRows = intRows + 1
+                intColumns = 0
+                For Each col In dt.Columns
+                    intColumns = intColumns + 1
+                    ' Row 1 holds the column names, so data row n goes to sheet row n + 1.
+                    xlApp.Cells(intRows + 1, intColumns) = rs(col.ColumnName)
+                Next
+            Next
 
-        xlWorkSheet.Columns.AutoFit()
-        SaveFileDialog.FileName = "Fabrikam"
-        If SaveFileDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            filename = SaveFileDialog.FileName
-        End If
-        ' If the dialog is cancelled, filename stays Nothing. VB treats Nothing as equal to "", so
-        ' nothing is saved.
-        If filename <> "" Then
-            Try
-                ' Deletes any existing file first so that SaveAs does not stop on Excel's
-                ' replace-file question.
+            xlWorkSheet.Columns.AutoFit()
+            SaveFileDialog.FileName = "Fabrikam"
+            If SaveFileDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                filename = SaveFileDialog.FileName
+            End If
+            ' If the dialog is cancelled, filename stays Nothing. VB treats Nothing as equal to "", so
+            ' nothing is saved.
+            If filename <> "" Then
+                ' Deletes any existing file first so that SaveAs does not stop on Excel's replace-file
+                ' question.
                 If File.Exists(filename) Then File.Delete(filename)
                 xlWorkBook.SaveAs(filename)
-            Catch
-                xlWorkBook.Close(False)
-                xlApp.Quit()
-                Throw
-            End Try
-            xlWorkBook.Close()
-        End If
-        xlApp.Quit()
+            End If
+        Finally
+            ' Saved, cancelled or failed, the workbook is closed with no further save and Excel
+            ' quits.
+            xlWorkBook.Close(False)
+            xlApp.Quit()
+        End Try
     End Sub
 
     ''' <summary>
