@@ -79,6 +79,33 @@ Public Class QuaneTecReportsAccountsTests
         Assert.Matches("\n  " & chosen & " \|", printed)
     End Sub
 
+    ' With the returns sorted by number the other way round, a click on the first row shows the
+    ' items of that return.
+    <Fact>
+    Public Sub ClickedReturnOfASortedGridShowsItsItems()
+        For n = 3001 To 3002
+            db.Scalar("INSERT INTO MasterReturnsProduct (Master_No, point_No, Cashier_No, Company_No, Branch_No, ReferanceInvoiceNo, Return_Date, Return_Time) VALUES (" & n & ", 1, 1, 1, 1, " & n & ", GETDATE(), GETDATE())")
+            db.Scalar("INSERT INTO SlaveReturnsProduct (Slave_No, PosNo, BranchNo, Item_Barcode, Ptoducts_Desc, Qty, Sell_Price) VALUES (" & n & ", 1, 1, N'3001', N'Tea30', 1, 2)")
+        Next
+        Dim chosen As Integer, shown As DataTable = Nothing
+        Screens.OnSta(Sub()
+                          Using frm As New frm_salesreportmaker
+                              frm.Show()
+                              frm.TabControl1.SelectedTab = frm.TabP_ReturnItems
+                              Screens.CallPrivate(frm, "FilldataMasterReturnProducts")
+                              Dim rows = frm.dtMasterReturnProduct.Rows
+                              Dim up = CInt(rows(0).Cells("Col_ReturnNo").Value) < CInt(rows(rows.Count - 1).Cells("Col_ReturnNo").Value)
+                              frm.dtMasterReturnProduct.Sort(frm.Col_ReturnNo, If(up, ComponentModel.ListSortDirection.Descending, ComponentModel.ListSortDirection.Ascending))
+                              chosen = CInt(rows(0).Cells("Col_ReturnNo").Value)
+                              frm.dtMasterReturnProduct.CurrentCell = rows(0).Cells("Col_ReturnNo")
+                              Screens.CallPrivate(frm, "dtMasterReturnProduct_CellClick", frm.dtMasterReturnProduct, New DataGridViewCellEventArgs(0, 0))
+                              shown = CType(frm.dtSlaveReturnProduct.DataSource, DataTable)
+                          End Using
+                      End Sub)
+        Assert.NotEmpty(shown.Rows)
+        Assert.All(shown.Rows.Cast(Of DataRow)(), Sub(r) Assert.Equal(chosen, CInt(r("Slave_No"))))
+    End Sub
+
     ' A business day that starts at 06:00 runs over two dates; checking By Shift and unchecking it
     ' again, twice, keeps the report to those two dates.
     <Fact>
