@@ -15,7 +15,7 @@ Public Class ShortcutGroup
     End Function
 
     Public Function ShorcutGroup_Update(ByVal Combo_Id As Integer, ByVal Effective As Boolean, ByVal Show_Combo As Boolean, ByVal Combo_Name_A As String, ByVal Combo_Name_E As String, ByVal Combo_Period_M_Frome As DateTime, ByVal Combo_Period_M_To As DateTime, ByVal Combo_Period_H_Frome As DateTime, ByVal Combo_Period_H_To As DateTime, ByVal Combo_ImageURL As String, ByVal Sub_Cat_ID As Integer, ByVal Combo_Item_ID As Integer, ByVal isFamilyCombo As Boolean, ByVal OldSub_Cat_ID As Integer) As Boolean
-        ShortcutGroupObj.ShorcutGroup_Update(Combo_Id, Effective, Show_Combo, Combo_Name_A, Combo_Name_E, Combo_Period_M_Frome, Combo_Period_M_To, Combo_Period_H_Frome, Combo_Period_H_To, Combo_ImageURL, Sub_Cat_ID, Combo_Item_ID, isFamilyCombo, OldSub_Cat_ID)
+        Return ShortcutGroupObj.ShorcutGroup_Update(Combo_Id, Effective, Show_Combo, Combo_Name_A, Combo_Name_E, Combo_Period_M_Frome, Combo_Period_M_To, Combo_Period_H_Frome, Combo_Period_H_To, Combo_ImageURL, Sub_Cat_ID, Combo_Item_ID, isFamilyCombo, OldSub_Cat_ID)
     End Function
 
     ''' <summary>
