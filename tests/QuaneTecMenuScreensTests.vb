@@ -133,6 +133,33 @@ Public Class QuaneTecMenuScreensTests
         Assert.Equal({"btn6501", "btn6502"}, listed)
     End Sub
 
+    ' A touch group renamed on its screen and changed with Yes is saved, and the screen says so.
+    <Fact>
+    Public Sub TouchGroupChangedOnItsScreenSaysItWasUpdated()
+        SubGroup(67, 1)
+        Dim said As String = Nothing
+        OnSta(Sub()
+                  Using groups As New frm_ShortcutGroup
+                      groups.Show()
+                      groups.txtComboId.Text = "67"
+                      groups.txtNameA.Text = "Lunch"
+                      groups.cmbSubCat.SelectedValue = 67
+                      WhenOpen(Of frm_Msg)(Sub(m) m.Close())
+                      groups.btn_Add.PerformClick()
+                      Dim row = groups.gvShortcutGroup.Rows.Cast(Of DataGridViewRow)().Single(Function(r) r.Cells("Combo_Id").Value.ToString = "67")
+                      groups.gvShortcutGroup.CurrentCell = row.Cells("Combo_Id")
+                      groups.txtNameA.Text = "Dinner"
+                      Dim yes As New Windows.Forms.Timer With {.Interval = 200, .Enabled = True}
+                      AddHandler yes.Tick, Sub() Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList().ForEach(Sub(f) f.DialogResult = DialogResult.Yes)
+                      WhenOpen(Of frm_Msg)(Sub(m) said = m.lbl_Msg.Text)
+                      groups.btn_Change.PerformClick()
+                      yes.Dispose()
+                  End Using
+              End Sub)
+        Assert.Equal("Dinner", db.Scalar("SELECT Combo_Name_A FROM Combo WHERE Combo_Id = 67"))
+        Assert.Equal("UpdateSuccessfully", said)
+    End Sub
+
     ' A scale type saved on its screen is offered on the item card's scale page.
     <Fact>
     Public Sub ScaleTypeIsOfferedOnTheItemCard()
