@@ -231,8 +231,8 @@ Partial Public Class PrintCrystalReport
                             Report.SetParameterValue("CaptionType", LetterInTheHoldBuissnes)
                         End If
                         ' The arguments are copies, collated, start page and end page. This prints
-                        ' one copy of pages 1 to 5, so a slip longer than 5 pages is cut.
-                        Report.PrintToPrinter(1, True, 1, 5)
+                        ' one copy of every page.
+                        Report.PrintToPrinter(1, True, 0, 0)
                         ' This runs only if the print above returned. An exception from either
                         ' call is shown to the user in a message box.
                         MaintenanceBarcode(dtInformation, HoldNumber, CustomerName, OrderNo, LetterInTheHoldBuissnes, WaterID, TabelSetNo, CompID, BranchID)
@@ -361,7 +361,7 @@ Partial Public Class PrintCrystalReport
 
                             ' A print error is shown and the loop goes on to the next printer.
                             Try
-                                Reports.PrintToPrinter(1, True, 1, 5)
+                                Reports.PrintToPrinter(1, True, 0, 0)
                             Catch ex As Exception
                                 MsgBox(ex.Message)
                             End Try
@@ -470,7 +470,7 @@ Partial Public Class PrintCrystalReport
                     End If
                     ' Unlike the main-order and add sections, no MaintenanceBarcode call follows
                     ' the update slip.
-                    Report.PrintToPrinter(1, True, 1, 5)
+                    Report.PrintToPrinter(1, True, 0, 0)
 
                 Else
 
@@ -568,7 +568,7 @@ Partial Public Class PrintCrystalReport
                             End Try
 
 
-                            Reports.PrintToPrinter(1, True, 1, 5)
+                            Reports.PrintToPrinter(1, True, 0, 0)
 
                             Reports.Close()
                             Reports.Dispose()
@@ -663,7 +663,7 @@ Partial Public Class PrintCrystalReport
                         Report.SetParameterValue("CustomerName", _R_CustomerName)
                         Report.SetParameterValue("CaptionType", LetterInTheHoldBuissnes)
                     End If
-                    Report.PrintToPrinter(1, True, 1, 5)
+                    Report.PrintToPrinter(1, True, 0, 0)
                     ' This is outside any Try, unlike the main-order call, so an exception here
                     ' ends the method before Report is closed.
                     MaintenanceBarcode(dtInformation, HoldNumber, CustomerName, OrderNo, LetterInTheHoldBuissnes, WaterID, TabelSetNo, CompID, BranchID)
@@ -782,7 +782,7 @@ Partial Public Class PrintCrystalReport
 
                             End Try
 
-                            Reports.PrintToPrinter(1, True, 1, 5)
+                            Reports.PrintToPrinter(1, True, 0, 0)
 
                             Reports.Close()
                             Reports.Dispose()
