@@ -178,9 +178,8 @@ Partial Public Class PrintCrystalReport
                         rptDocument.SetParameterValue("CustomerPhone", Cphone)
                         rptDocument.SetParameterValue("CustomerAdress", Dadress)
                     End If
-                    ' The arguments are one copy, collated, pages 1 to 5. A ticket longer than
-                    ' five pages is cut off after page 5.
-                    rptDocument.PrintToPrinter(1, True, 1, 5)
+                    ' The arguments are one copy, collated, every page.
+                    rptDocument.PrintToPrinter(1, True, 0, 0)
                 Else
 
                     ' Each row of this table gives a printer name in PrinterNameTex. Printers that
@@ -289,7 +288,7 @@ Partial Public Class PrintCrystalReport
                                 End If
 
                             End Try
-                            rptPrinterDocument.PrintToPrinter(1, True, 1, 5)
+                            rptPrinterDocument.PrintToPrinter(1, True, 0, 0)
 
                             ' Each per-printer document is closed and disposed before moving to
                             ' the next printer, so report jobs do not build up over a long printer
@@ -378,7 +377,7 @@ Partial Public Class PrintCrystalReport
                         rptDocument.SetParameterValue("CustomerPhone", Cphone)
                         rptDocument.SetParameterValue("CustomerAdress", Dadress)
                     End If
-                    rptDocument.PrintToPrinter(1, True, 1, 5)
+                    rptDocument.PrintToPrinter(1, True, 0, 0)
                 Else
                     Dim dtSetting As DataTable = dtGetAllPrintersInstalledOnComputer()
                     Dim dtprinterName As New DataTable
@@ -457,7 +456,7 @@ Partial Public Class PrintCrystalReport
                                 End Try
 
                             End Try
-                            rptPrinterDocument.PrintToPrinter(1, True, 1, 5)
+                            rptPrinterDocument.PrintToPrinter(1, True, 0, 0)
 
                             rptPrinterDocument.Close()
                             rptPrinterDocument.Dispose()
@@ -536,7 +535,7 @@ Partial Public Class PrintCrystalReport
                         rptDocument.SetParameterValue("CustomerPhone", Cphone)
                         rptDocument.SetParameterValue("CustomerAdress", Dadress)
                     End If
-                    rptDocument.PrintToPrinter(1, True, 1, 5)
+                    rptDocument.PrintToPrinter(1, True, 0, 0)
                 Else
                     Dim dtSetting As DataTable = dtGetAllPrintersInstalledOnComputer()
                     Dim dtprinterName As New DataTable
@@ -642,7 +641,7 @@ Partial Public Class PrintCrystalReport
                                 Catch e2 As Exception
                                 End Try
                             End Try
-                            rptPrinterDocument.PrintToPrinter(1, True, 1, 5)
+                            rptPrinterDocument.PrintToPrinter(1, True, 0, 0)
 
                             rptPrinterDocument.Close()
                             rptPrinterDocument.Dispose()
