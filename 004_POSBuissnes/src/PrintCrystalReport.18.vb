@@ -275,9 +275,8 @@ Partial Public Class PrintCrystalReport
             LineNo = 19
 
             Try
-                ' One collated copy of pages 1 through 5 is printed, so an invoice longer than
-                ' five pages stops at page 5.
-                MyReport.PrintToPrinter(1, True, 1, 5)
+                ' One collated copy of every page is printed.
+                MyReport.PrintToPrinter(1, True, 0, 0)
             Catch ex As Exception
                 Debug.Print(ex.Message)
                 WriteError(ex.Message, LineNo, "PrintDetailsOfInvoiceByInvoiceID", InvoiceID)
