@@ -78,8 +78,8 @@ Partial Public Class PrintCrystalReport
             End Try
 
         End Try
-        ' One copy, collated, pages 1 to 5 only.
-        rptIn.PrintToPrinter(1, True, 1, 5)
+        ' One copy, collated, every page.
+        rptIn.PrintToPrinter(1, True, 0, 0)
         rptIn.Close()
         rptIn.Dispose()
         RPTReturnInvoice.Dispose()
@@ -203,8 +203,8 @@ Partial Public Class PrintCrystalReport
                         Catch ex As Exception
 
                         End Try
-                        ' One copy, collated, pages 1 to 5 only.
-                        rptIn.PrintToPrinter(1, True, 1, 5)
+                        ' One copy, collated, every page.
+                        rptIn.PrintToPrinter(1, True, 0, 0)
                         rptIn.Close()
                         rptIn.Dispose()
                         RPTUpDateInvoice.Dispose()
