@@ -180,13 +180,13 @@ Partial Public Class PrintCrystalReport
 
                                 End Try
                                 If dtReport.Rows(0).Item("Order_Type_No") = OrderType.Delivery Then
-                                    ' The arguments are copies, collated, start page and end page.
-                                    ' Pages after 5 are never printed. Delivery orders print
+                                    ' The arguments are copies, collated, start page and end page;
+                                    ' 0, 0 prints every page. Delivery orders print
                                     ' NumberOfPtintDeliveryInvoice copies, and every other type
                                     ' prints one.
-                                    rpt.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 1, 5)
+                                    rpt.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 0, 0)
                                 Else
-                                    rpt.PrintToPrinter(1, True, 1, 5)
+                                    rpt.PrintToPrinter(1, True, 0, 0)
                                 End If
 
                                 ' The report is closed and disposed after each print so the report
@@ -304,9 +304,9 @@ Partial Public Class PrintCrystalReport
                                     End Try
 
                                     If dtReport.Rows(0).Item("Order_Type_No") = OrderType.Delivery Then
-                                        rpt.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 1, 5)
+                                        rpt.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 0, 0)
                                     Else
-                                        rpt.PrintToPrinter(1, True, 1, 5)
+                                        rpt.PrintToPrinter(1, True, 0, 0)
                                     End If
 
                                     rpt.Close()
@@ -417,9 +417,9 @@ Partial Public Class PrintCrystalReport
                                     End Try
 
                                     If dtReport.Rows(0).Item("Order_Type_No") = OrderType.Delivery Then
-                                        rpt.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 1, 5)
+                                        rpt.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 0, 0)
                                     Else
-                                        rpt.PrintToPrinter(1, True, 1, 5)
+                                        rpt.PrintToPrinter(1, True, 0, 0)
                                     End If
 
                                     rpt.Close()
@@ -530,9 +530,9 @@ Partial Public Class PrintCrystalReport
                                         End Try
 
                                         If dtReport.Rows(0).Item("Order_Type_No") = OrderType.Delivery Then
-                                            rpt.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 1, 5)
+                                            rpt.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 0, 0)
                                         Else
-                                            rpt.PrintToPrinter(1, True, 1, 5)
+                                            rpt.PrintToPrinter(1, True, 0, 0)
                                         End If
 
                                         rpt.Close()
@@ -649,11 +649,11 @@ Partial Public Class PrintCrystalReport
                     End Try
                 End Try
 
-                ' Delivery orders get the configured number of copies, limited to pages 1 to 5.
+                ' Delivery orders get the configured number of copies, every page.
                 If dtReport.Rows(0).Item("Order_Type_No") = OrderType.Delivery Then
-                    rpt.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 1, 5)
+                    rpt.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 0, 0)
                 Else
-                    rpt.PrintToPrinter(1, True, 1, 5)
+                    rpt.PrintToPrinter(1, True, 0, 0)
                 End If
 
                 rpt.Close()
