@@ -64,8 +64,8 @@ Partial Public Class PrintCrystalReport
 
       End Try
     End Try
-    ' One copy, collated, pages 1 to 5 only; any later pages are not printed.
-    cryRpt.PrintToPrinter(1, True, 1, 5)
+    ' One copy, collated, every page.
+    cryRpt.PrintToPrinter(1, True, 0, 0)
     cryRpt.Close()
     cryRpt.Dispose()
     dtReportData.Dispose()
@@ -177,8 +177,8 @@ Partial Public Class PrintCrystalReport
         End Try
       End Try
 
-      ' NOC is the number of copies, printed collated, pages 1 to 5.
-      cryRpt.PrintToPrinter(NOC, True, 1, 5)
+      ' NOC is the number of copies, printed collated, every page.
+      cryRpt.PrintToPrinter(NOC, True, 0, 0)
     ElseIf Print(9).ToString() = "T" Then
       Try
         ' The A4 layout first tries a printer named "Lable"; the fallback search below matches on
@@ -197,7 +197,7 @@ Partial Public Class PrintCrystalReport
 
         End Try
       End Try
-      cryRpt.PrintToPrinter(NOC, True, 1, 5)
+      cryRpt.PrintToPrinter(NOC, True, 0, 0)
     End If
 
 
