@@ -245,7 +245,7 @@ Partial Public Class PrintCrystalReport
             Catch ex1 As Exception
             End Try
         End Try
-        rd.PrintToPrinter(1, True, 1, 5)
+        rd.PrintToPrinter(1, True, 0, 0)
         Return rd
     End Function
 
