@@ -85,8 +85,8 @@ Partial Public Class PrintCrystalReport
         End Try
 
 
-        ' Prints one collated copy of pages 1 to 5 only, then returns the report.
-        rptDoc.PrintToPrinter(1, True, 1, 5)
+        ' Prints one collated copy of every page, then returns the report.
+        rptDoc.PrintToPrinter(1, True, 0, 0)
         Return rptDoc
 
     End Function
@@ -130,7 +130,7 @@ Partial Public Class PrintCrystalReport
         End Try
 
 
-        rptDoc.PrintToPrinter(1, True, 1, 5)
+        rptDoc.PrintToPrinter(1, True, 0, 0)
         Return rptDoc
     End Function
 
