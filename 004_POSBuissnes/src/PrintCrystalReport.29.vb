@@ -180,9 +180,8 @@ Partial Public Class PrintCrystalReport
                         report.SetParameterValue("HoldNumber", Hold_Table_DataAcces.GetHoldName(_R_TableNumber))
                         report.SetParameterValue("CustomerName", _R_CustomerName)
                     End If
-                    ' The arguments mean one copy, collated, pages 1 to 5. A ticket longer than
-                    ' five pages is cut off after page 5.
-                    report.PrintToPrinter(1, True, 1, 5)
+                    ' The arguments mean one copy, collated, every page.
+                    report.PrintToPrinter(1, True, 0, 0)
 
                 Else
 
@@ -291,7 +290,7 @@ Partial Public Class PrintCrystalReport
                             End Try
 
 
-                            report1.PrintToPrinter(1, True, 1, 5)
+                            report1.PrintToPrinter(1, True, 0, 0)
                             ' Each printer's report is closed and disposed inside the loop, so
                             ' report-engine resources are released per printer rather than held
                             ' until the method ends.
@@ -394,7 +393,7 @@ Partial Public Class PrintCrystalReport
                         report.SetParameterValue("HoldNumber", Hold_Table_DataAcces.GetHoldName(_R_TableNumber)) 'i made data in _R_TableNumber
                         report.SetParameterValue("CustomerName", _R_CustomerName)
                     End If
-                    report.PrintToPrinter(1, True, 1, 5)
+                    report.PrintToPrinter(1, True, 0, 0)
                 Else
                     ' The per-printer removal pass mirrors the new-items loop but has no second
                     ' fallback printer lookup.
@@ -477,7 +476,7 @@ Partial Public Class PrintCrystalReport
                             End Try
 
 
-                            report1.PrintToPrinter(1, True, 1, 5)
+                            report1.PrintToPrinter(1, True, 0, 0)
                             ' The report is released per printer, as in the new-items loop.
                             report1.Close()
                             report1.Dispose()
@@ -565,7 +564,7 @@ Partial Public Class PrintCrystalReport
                         report.SetParameterValue("HoldNumber", Hold_Table_DataAcces.GetHoldName(_R_TableNumber))
                         report.SetParameterValue("CustomerName", _R_CustomerName)
                     End If
-                    report.PrintToPrinter(1, True, 1, 5)
+                    report.PrintToPrinter(1, True, 0, 0)
                 Else
                     Dim dtGetAllPrintersInstalledOnComputer As DataTable = SharedModule.dtGetAllPrintersInstalledOnComputer()
                     Dim DtInformation_Slave As New DataTable
@@ -665,9 +664,8 @@ Partial Public Class PrintCrystalReport
                             End Try
 
 
-                            ' Same page range as the other tickets: one collated copy, pages 1 to
-                            ' 5.
-                            report_Slave2.PrintToPrinter(1, True, 1, 5)
+                            ' Same page range as the other tickets: one collated copy, every page.
+                            report_Slave2.PrintToPrinter(1, True, 0, 0)
                             report_Slave2.Close()
                             report_Slave2.Dispose()
                             GC.Collect()
