@@ -90,9 +90,9 @@ Partial Public Class PrintCrystalReport
             Catch ex2 As Exception
             End Try
         End Try
-        ' NOC copies, collated, pages 1 through 5.
+        ' NOC copies, collated, every page.
         Try
-            report.PrintToPrinter(NOC, True, 1, 5)
+            report.PrintToPrinter(NOC, True, 0, 0)
         Finally
             report.Close()
 
