@@ -256,11 +256,10 @@ Partial Public Class PrintCrystalReport
                                 Try
                                     If (nOrderedPrintersDt.Rows(0)("Order_Type_No") = SharedModule.OrderType.Delivery) Then
                                         ' Delivery tickets print NumberOfPtintDeliveryInvoice collated
-                                        ' copies and all others print one. Only pages 1 to 5 are sent,
-                                        ' so a longer ticket stops after page 5.
-                                        PrintInv.PrintToPrinter(SharedModule.NumberOfPtintDeliveryInvoice, True, 1, 5)
+                                        ' copies and all others print one. Every page is sent.
+                                        PrintInv.PrintToPrinter(SharedModule.NumberOfPtintDeliveryInvoice, True, 0, 0)
                                     Else
-                                        PrintInv.PrintToPrinter(1, True, 1, 5)
+                                        PrintInv.PrintToPrinter(1, True, 0, 0)
                                     End If
                                 Finally
                                     ' The report is closed and disposed after each ticket, because a
@@ -412,9 +411,9 @@ Partial Public Class PrintCrystalReport
                                     End Try
                                     ' Copy count and page range match the first group.
                                     If (nOrderedPrintersDt.Rows(0)("Order_Type_No") = SharedModule.OrderType.Delivery) Then
-                                        PrintInv.PrintToPrinter(SharedModule.NumberOfPtintDeliveryInvoice, True, 1, 5)
+                                        PrintInv.PrintToPrinter(SharedModule.NumberOfPtintDeliveryInvoice, True, 0, 0)
                                     Else
-                                        PrintInv.PrintToPrinter(1, True, 1, 5)
+                                        PrintInv.PrintToPrinter(1, True, 0, 0)
                                     End If
                                     PrintInv.Close()
                                     PrintInv.Dispose()
@@ -595,9 +594,9 @@ Partial Public Class PrintCrystalReport
                                     End Try
                                 End Try
                                 If (nOrderedPrintersDt.Rows(0)("Order_Type_No") = SharedModule.OrderType.Delivery) Then
-                                    PrintInv.PrintToPrinter(SharedModule.NumberOfPtintDeliveryInvoice, True, 1, 5)
+                                    PrintInv.PrintToPrinter(SharedModule.NumberOfPtintDeliveryInvoice, True, 0, 0)
                                 Else
-                                    PrintInv.PrintToPrinter(1, True, 1, 5)
+                                    PrintInv.PrintToPrinter(1, True, 0, 0)
                                 End If
 
                                 PrintInv.Close()
@@ -731,9 +730,9 @@ Partial Public Class PrintCrystalReport
                                         End Try
                                     End Try
                                     If (nOrderedPrintersDt.Rows(0)("Order_Type_No") = SharedModule.OrderType.Delivery) Then
-                                        PrintInv.PrintToPrinter(SharedModule.NumberOfPtintDeliveryInvoice, True, 1, 5)
+                                        PrintInv.PrintToPrinter(SharedModule.NumberOfPtintDeliveryInvoice, True, 0, 0)
                                     Else
-                                        PrintInv.PrintToPrinter(1, True, 1, 5)
+                                        PrintInv.PrintToPrinter(1, True, 0, 0)
                                     End If
 
                                     PrintInv.Close()
@@ -936,11 +935,11 @@ Partial Public Class PrintCrystalReport
                     End Try
                 End Try
                 ' Delivery tickets print the configured number of copies, and others print one,
-                ' pages 1 to 5.
+                ' every page.
                 If (nOrderedPrintersDt.Rows(0)("Order_Type_No") = SharedModule.OrderType.Delivery) Then
-                    PrintInv_.PrintToPrinter(SharedModule.NumberOfPtintDeliveryInvoice, True, 1, 5)
+                    PrintInv_.PrintToPrinter(SharedModule.NumberOfPtintDeliveryInvoice, True, 0, 0)
                 Else
-                    PrintInv_.PrintToPrinter(1, True, 1, 5)
+                    PrintInv_.PrintToPrinter(1, True, 0, 0)
                 End If
                 ' The report and table are released before returning.
                 PrintInv_.Close()
