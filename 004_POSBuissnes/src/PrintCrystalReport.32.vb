@@ -163,9 +163,8 @@ Partial Public Class PrintCrystalReport
                         rptInvoice.SetParameterValue("CustomerName", _R_CustomerName)
 
                     End If
-                    ' One copy, collated, pages 1 to 5 only. A ticket longer than five pages is
-                    ' cut there.
-                    rptInvoice.PrintToPrinter(1, True, 1, 5)
+                    ' One copy, collated, every page.
+                    rptInvoice.PrintToPrinter(1, True, 0, 0)
                 Else
                     Dim dtNewItemDetailToKitchenPrinter_BY_PrinterName As DataTable
                     ' The printer list is read again for each ticket kind and disposed after its
@@ -261,7 +260,7 @@ Partial Public Class PrintCrystalReport
 
                             ' Each printer's report is printed, closed and disposed before the
                             ' next printer's report is loaded.
-                            rptInvoice_1.PrintToPrinter(1, True, 1, 5)
+                            rptInvoice_1.PrintToPrinter(1, True, 0, 0)
                             rptInvoice_1.Close()
                             rptInvoice_1.Dispose()
                             GC.Collect()
@@ -325,7 +324,7 @@ Partial Public Class PrintCrystalReport
                         rptInvoice.SetParameterValue("CustomerName", _R_CustomerName)
                     End If
 
-                    rptInvoice.PrintToPrinter(1, True, 1, 5)
+                    rptInvoice.PrintToPrinter(1, True, 0, 0)
                 Else
                     Dim dtDeleteItemDetailToKitchenPrinter_BY_PrinterName As DataTable
                     Dim dtPrinters As DataTable = SharedModule.dtGetAllPrintersInstalledOnComputer
@@ -397,7 +396,7 @@ Partial Public Class PrintCrystalReport
                                 End Try
                             End Try
 
-                            rptInvoice_1.PrintToPrinter(1, True, 1, 5)
+                            rptInvoice_1.PrintToPrinter(1, True, 0, 0)
                             rptInvoice_1.Close()
                             rptInvoice_1.Dispose()
                             GC.Collect()
@@ -454,7 +453,7 @@ Partial Public Class PrintCrystalReport
                         rptInvoice.SetParameterValue("HoldNumber", POSDataAccess.Hold_Table_DataAcces.GetHoldName(_R_TableNumber))
                         rptInvoice.SetParameterValue("CustomerName", _R_CustomerName)
                     End If
-                    rptInvoice.PrintToPrinter(1, True, 1, 5)
+                    rptInvoice.PrintToPrinter(1, True, 0, 0)
                 Else
                     Dim dtAddItemDetailToKitchenPrinter_BY_PrinterName As DataTable
                     Dim dtPrinters As DataTable = SharedModule.dtGetAllPrintersInstalledOnComputer
@@ -538,7 +537,7 @@ Partial Public Class PrintCrystalReport
                             End Try
 
 
-                            rptInvoice_1.PrintToPrinter(1, True, 1, 5)
+                            rptInvoice_1.PrintToPrinter(1, True, 0, 0)
                             rptInvoice_1.Close()
                             rptInvoice_1.Dispose()
                             GC.Collect()
