@@ -176,9 +176,8 @@ Partial Public Class PrintCrystalReport
                         report.SetParameterValue("CaptionType", LetterInTheHoldBuissnes)
                     End If
 
-                    ' One copy, collated, pages 1 to 5. A ticket longer than five pages loses the
-                    ' rest.
-                    report.PrintToPrinter(1, True, 1, 5)
+                    ' One copy, collated, every page.
+                    report.PrintToPrinter(1, True, 0, 0)
                 Else
                     ' Printers with no items of this hold get no ticket.
                     Dim dtPrinterNames As DataTable = dtGetAllPrintersInstalledOnComputer()
@@ -265,7 +264,7 @@ Partial Public Class PrintCrystalReport
                             ' Each per-printer document is printed, closed and disposed before the
                             ' next printer is handled. At most one of them is open at a time
                             ' however many printers are installed.
-                            reportHold.PrintToPrinter(1, True, 1, 5)
+                            reportHold.PrintToPrinter(1, True, 0, 0)
                             reportHold.Close()
                             reportHold.Dispose()
                             GC.Collect()
@@ -333,7 +332,7 @@ Partial Public Class PrintCrystalReport
                         report.SetParameterValue("CaptionType", LetterInTheHoldBuissnes)
                     End If
 
-                    report.PrintToPrinter(1, True, 1, 5)
+                    report.PrintToPrinter(1, True, 0, 0)
                 Else
                     Dim dtPrinterNames As DataTable = dtGetAllPrintersInstalledOnComputer()
                     Dim dtUpdatePrinterNamesItem As New DataTable
@@ -397,7 +396,7 @@ Partial Public Class PrintCrystalReport
                                 Catch
                                 End Try
                             End Try
-                            reportHold.PrintToPrinter(1, True, 1, 5)
+                            reportHold.PrintToPrinter(1, True, 0, 0)
                             reportHold.Close()
                             reportHold.Dispose()
                             GC.Collect()
@@ -460,7 +459,7 @@ Partial Public Class PrintCrystalReport
                         report.SetParameterValue("CaptionType", LetterInTheHoldBuissnes)
                     End If
 
-                    report.PrintToPrinter(1, True, 1, 5)
+                    report.PrintToPrinter(1, True, 0, 0)
 
                 Else
                     Dim dtPrinterNames As DataTable = dtGetAllPrintersInstalledOnComputer()
@@ -545,7 +544,7 @@ Partial Public Class PrintCrystalReport
                                 Catch
                                 End Try
                             End Try
-                            reportHold.PrintToPrinter(1, True, 1, 5)
+                            reportHold.PrintToPrinter(1, True, 0, 0)
 
                             reportHold.Close()
                             reportHold.Dispose()
