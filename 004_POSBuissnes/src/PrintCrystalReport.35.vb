@@ -146,9 +146,8 @@ Partial Public Class PrintCrystalReport
                         rd.SetParameterValue("CustomerName", _R_CustomerName)
                         rd.SetParameterValue("CaptionType", LetterInTheHoldBuissnes)
                     End If
-                    ' One copy, collated, pages 1 through 5; pages after the fifth are not
-                    ' printed.
-                    rd.PrintToPrinter(1, True, 1, 5)
+                    ' One copy, collated, every page.
+                    rd.PrintToPrinter(1, True, 0, 0)
 
                     ' Barcode printing follows only the single-printer new-order ticket, not the
                     ' per-printer tickets or the change tickets.
@@ -241,7 +240,7 @@ Partial Public Class PrintCrystalReport
                             End Try
                             ' Each per-printer report is closed and disposed right after printing,
                             ' so no report stays open while the loop moves to the next printer.
-                            CGrid1.PrintToPrinter(1, True, 1, 5)
+                            CGrid1.PrintToPrinter(1, True, 0, 0)
                             CGrid1.Close()
                             CGrid1.Dispose()
                             GC.Collect()
@@ -316,7 +315,7 @@ Partial Public Class PrintCrystalReport
                         rd.SetParameterValue("CustomerName", _R_CustomerName)
                         rd.SetParameterValue("CaptionType", LetterInTheHoldBuissnes)
                     End If
-                    rd.PrintToPrinter(1, True, 1, 5)
+                    rd.PrintToPrinter(1, True, 0, 0)
                 Else
                     Dim dtPrinter As DataTable = dtGetAllPrintersInstalledOnComputer()
                     Dim dtItemOfPrinter As New DataTable
@@ -383,7 +382,7 @@ Partial Public Class PrintCrystalReport
                                 End Try
                             End Try
 
-                            CGrid1.PrintToPrinter(1, True, 1, 5)
+                            CGrid1.PrintToPrinter(1, True, 0, 0)
                             CGrid1.Close()
                             CGrid1.Dispose()
                             GC.Collect()
@@ -453,7 +452,7 @@ Partial Public Class PrintCrystalReport
                         rd.SetParameterValue("CaptionType", LetterInTheHoldBuissnes)
                     End If
 
-                    rd.PrintToPrinter(1, True, 1, 5)
+                    rd.PrintToPrinter(1, True, 0, 0)
                 Else
                     Dim dtPrinter As DataTable = dtGetAllPrintersInstalledOnComputer()
                     Dim dtItemOfPrinter As New DataTable
@@ -544,7 +543,7 @@ Partial Public Class PrintCrystalReport
                             End Try
 
 
-                            CGrid1.PrintToPrinter(1, True, 1, 5)
+                            CGrid1.PrintToPrinter(1, True, 0, 0)
                             CGrid1.Close()
                             CGrid1.Dispose()
                             GC.Collect()
