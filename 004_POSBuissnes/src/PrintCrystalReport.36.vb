@@ -190,9 +190,8 @@ Partial Public Class PrintCrystalReport
                         crReportDocument.SetParameterValue("CustomerAdress", Dadress)
                     End If
 
-                    ' PrintToPrinter(1, True, 1, 5) prints one collated copy of pages 1 to 5, so a
-                    ' ticket longer than five pages is cut off on paper.
-                    crReportDocument.PrintToPrinter(1, True, 1, 5)
+                    ' PrintToPrinter(1, True, 0, 0) prints one collated copy of every page.
+                    crReportDocument.PrintToPrinter(1, True, 0, 0)
                 Else
                     Dim PrintersData As DataTable
                     ' Printers with no items for this hold get no ticket. This path chooses its
@@ -290,7 +289,7 @@ Partial Public Class PrintCrystalReport
 
                             End Try
 
-                            cReportDocument.PrintToPrinter(1, True, 1, 5)
+                            cReportDocument.PrintToPrinter(1, True, 0, 0)
                             cReportDocument.Close()
                             cReportDocument.Dispose()
                             GC.Collect()
@@ -356,7 +355,7 @@ Partial Public Class PrintCrystalReport
                         crReportDocument.SetParameterValue("CustomerAdress", Dadress)
                     End If
 
-                    crReportDocument.PrintToPrinter(1, True, 1, 5)
+                    crReportDocument.PrintToPrinter(1, True, 0, 0)
                 Else
                     Dim PrintersData As DataTable
                     PrintersData = SharedModule.dtGetAllPrintersInstalledOnComputer()
@@ -431,7 +430,7 @@ Partial Public Class PrintCrystalReport
                                 End Try
                             End Try
 
-                            cReportDocument.PrintToPrinter(1, True, 1, 5)
+                            cReportDocument.PrintToPrinter(1, True, 0, 0)
                             cReportDocument.Close()
                             cReportDocument.Dispose()
                             GC.Collect()
@@ -494,7 +493,7 @@ Partial Public Class PrintCrystalReport
                         crReportDocument.SetParameterValue("CustomerAdress", Dadress)
                     End If
 
-                    crReportDocument.PrintToPrinter(1, True, 1, 5)
+                    crReportDocument.PrintToPrinter(1, True, 0, 0)
                 Else
                     Dim PrintersData As DataTable
                     PrintersData = SharedModule.dtGetAllPrintersInstalledOnComputer()
@@ -585,7 +584,7 @@ Partial Public Class PrintCrystalReport
                                 End Try
                             End Try
 
-                            cReportDocument.PrintToPrinter(1, True, 1, 5)
+                            cReportDocument.PrintToPrinter(1, True, 0, 0)
                             cReportDocument.Close()
                             cReportDocument.Dispose()
                             GC.Collect()
