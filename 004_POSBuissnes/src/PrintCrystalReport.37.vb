@@ -97,9 +97,9 @@ Partial Public Class PrintCrystalReport
 
             End Try
 
-            ' One copy, collated, pages 1 through 5 only.
+            ' One copy, collated, every page.
             Try
-                newReportDocument.PrintToPrinter(1, True, 1, 5)
+                newReportDocument.PrintToPrinter(1, True, 0, 0)
             Finally
                 newReportDocument.Close()
                 newReportDocument.Dispose()
