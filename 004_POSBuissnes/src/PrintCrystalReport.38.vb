@@ -186,11 +186,10 @@ Partial Public Class PrintCrystalReport
                                 ' one.
                                 If InvoicesReportInformations.Rows(0)("Order_Type_No") = SharedModule.OrderType.Delivery Then
                                     ' The arguments are copies, collated, first page and last
-                                    ' page. At most pages 1 to 5 reach the printer, and a
-                                    ' ticket longer than five pages stops after page 5.
-                                    Crp_Invoices.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 1, 5)
+                                    ' page; 0, 0 sends every page to the printer.
+                                    Crp_Invoices.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 0, 0)
                                 Else
-                                    Crp_Invoices.PrintToPrinter(1, True, 1, 5)
+                                    Crp_Invoices.PrintToPrinter(1, True, 0, 0)
                                 End If
 
                                 ' Close and Dispose release this report before the next row
@@ -299,9 +298,9 @@ Partial Public Class PrintCrystalReport
                                         End Try
                                     End Try
                                     If InvoicesReportInformations.Rows(0)("Order_Type_No") = SharedModule.OrderType.Delivery Then
-                                        Crp_Invoices.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 1, 5)
+                                        Crp_Invoices.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 0, 0)
                                     Else
-                                        Crp_Invoices.PrintToPrinter(1, True, 1, 5)
+                                        Crp_Invoices.PrintToPrinter(1, True, 0, 0)
                                     End If
 
                                     Crp_Invoices.Close()
@@ -409,9 +408,9 @@ Partial Public Class PrintCrystalReport
                                         End Try
                                     End Try
                                     If InvoicesReportInformations.Rows(0)("Order_Type_No") = SharedModule.OrderType.Delivery Then
-                                        Crp_Invoices.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 1, 5)
+                                        Crp_Invoices.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 0, 0)
                                     Else
-                                        Crp_Invoices.PrintToPrinter(1, True, 1, 5)
+                                        Crp_Invoices.PrintToPrinter(1, True, 0, 0)
                                     End If
 
                                     Crp_Invoices.Close()
@@ -517,9 +516,9 @@ Partial Public Class PrintCrystalReport
                                             End Try
                                         End Try
                                         If InvoicesReportInformations.Rows(0)("Order_Type_No") = SharedModule.OrderType.Delivery Then
-                                            Crp_Invoices.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 1, 5)
+                                            Crp_Invoices.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 0, 0)
                                         Else
-                                            Crp_Invoices.PrintToPrinter(1, True, 1, 5)
+                                            Crp_Invoices.PrintToPrinter(1, True, 0, 0)
                                         End If
 
                                         Crp_Invoices.Close()
@@ -633,9 +632,9 @@ Partial Public Class PrintCrystalReport
                 ' As on the split path, the copy count is decided by the first row's order
                 ' type alone.
                 If InvoicesReportInformations.Rows(0)("Order_Type_No") = SharedModule.OrderType.Delivery Then
-                    Crp_Invoices.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 1, 5)
+                    Crp_Invoices.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 0, 0)
                 Else
-                    Crp_Invoices.PrintToPrinter(1, True, 1, 5)
+                    Crp_Invoices.PrintToPrinter(1, True, 0, 0)
                 End If
 
                 Crp_Invoices.Close()
