@@ -150,19 +150,18 @@ Partial Public Class PrintCrystalReport
             Select Case dtInnotone.Rows(0)("Order_Type_No")
                 Case OrderType.TakeAway
                     For i As Integer = 0 To NoOfInvoiceCopys - 1
-                        ' PrintToPrinter(1, True, 1, 5) sends one collated copy of pages 1 to 5
-                        ' only, so pages past the fifth are not printed.
-                        rptDocument.PrintToPrinter(1, True, 1, 5)
+                        ' PrintToPrinter(1, True, 0, 0) sends one collated copy of every page.
+                        rptDocument.PrintToPrinter(1, True, 0, 0)
 
                     Next
                 Case OrderType.Delivery
                     For i As Integer = 0 To PrintTowCopys - 1
-                        rptDocument.PrintToPrinter(1, True, 1, 5)
+                        rptDocument.PrintToPrinter(1, True, 0, 0)
 
                     Next
 
                 Case Else
-                    rptDocument.PrintToPrinter(1, True, 1, 5)
+                    rptDocument.PrintToPrinter(1, True, 0, 0)
 
             End Select
         End If
@@ -219,7 +218,7 @@ Partial Public Class PrintCrystalReport
 
             End Try
         End Try
-        rptDocument.PrintToPrinter(1, True, 1, 5)
+        rptDocument.PrintToPrinter(1, True, 0, 0)
 
 
         rptDocument.Close()
@@ -340,7 +339,7 @@ Partial Public Class PrintCrystalReport
                 Catch ex As Exception
 
                 End Try
-                rptDocument.PrintToPrinter(1, True, 1, 5)
+                rptDocument.PrintToPrinter(1, True, 0, 0)
                 rptDocument.Close()
                 rptDocument.Dispose()
                 GC.Collect()
@@ -439,7 +438,7 @@ Partial Public Class PrintCrystalReport
             Catch ex As Exception
 
             End Try
-            rptDocument.PrintToPrinter(1, True, 1, 5)
+            rptDocument.PrintToPrinter(1, True, 0, 0)
             rptDocument.Close()
             rptDocument.Dispose()
             GC.Collect()
