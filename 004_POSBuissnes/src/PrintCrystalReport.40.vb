@@ -152,13 +152,12 @@ Partial Public Class PrintCrystalReport
                 End Try
 
                 ' The arguments are copies, collated, start page and end page. A delivery with
-                ' NumberOfPtintDeliveryInvoice set to 2 prints two collated copies. Only pages 1
-                ' to 5 ever print, so a seven-page slip loses its last two pages.
+                ' NumberOfPtintDeliveryInvoice set to 2 prints two collated copies of every page.
                 If dt.Rows(0)("Order_Type_No") = OrderType.Delivery Then
-                    crReportDocument.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 1, 5)
+                    crReportDocument.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 0, 0)
 
                 Else
-                    crReportDocument.PrintToPrinter(1, True, 1, 5)
+                    crReportDocument.PrintToPrinter(1, True, 0, 0)
                 End If
 
                 ' Close must come before Dispose so the loaded report is released. dt is disposed
@@ -286,10 +285,10 @@ Partial Public Class PrintCrystalReport
                                 ' Delivery orders print the configured number of copies per
                                 ' printer group. Other order types print one.
                                 If dt.Rows(0)("Order_Type_No") = OrderType.Delivery Then
-                                    crReportDocument.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 1, 5)
+                                    crReportDocument.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 0, 0)
 
                                 Else
-                                    crReportDocument.PrintToPrinter(1, True, 1, 5)
+                                    crReportDocument.PrintToPrinter(1, True, 0, 0)
                                 End If
 
                                 crReportDocument.Close()
@@ -400,12 +399,12 @@ Partial Public Class PrintCrystalReport
                                     End Try
 
                                     ' The copies and page range here match the other slips:
-                                    ' delivery count or 1, pages 1 to 5.
+                                    ' delivery count or 1, every page.
                                     If dt.Rows(0)("Order_Type_No") = OrderType.Delivery Then
-                                        crReportDocument.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 1, 5)
+                                        crReportDocument.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 0, 0)
 
                                     Else
-                                        crReportDocument.PrintToPrinter(1, True, 1, 5)
+                                        crReportDocument.PrintToPrinter(1, True, 0, 0)
                                     End If
                                     crReportDocument.Close()
                                     crReportDocument.Dispose()
@@ -519,10 +518,10 @@ Partial Public Class PrintCrystalReport
                                 End Try
 
                                 If dt.Rows(0)("Order_Type_No") = OrderType.Delivery Then
-                                    crReportDocument.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 1, 5)
+                                    crReportDocument.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 0, 0)
 
                                 Else
-                                    crReportDocument.PrintToPrinter(1, True, 1, 5)
+                                    crReportDocument.PrintToPrinter(1, True, 0, 0)
                                 End If
 
                                 crReportDocument.Close()
@@ -633,12 +632,12 @@ Partial Public Class PrintCrystalReport
                                     End Try
 
                                     ' Delivery orders print the configured number of copies. Other
-                                    ' order types print one copy of pages 1 to 5.
+                                    ' order types print one copy of every page.
                                     If dt.Rows(0)("Order_Type_No") = OrderType.Delivery Then
-                                        crReportDocument.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 1, 5)
+                                        crReportDocument.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 0, 0)
 
                                     Else
-                                        crReportDocument.PrintToPrinter(1, True, 1, 5)
+                                        crReportDocument.PrintToPrinter(1, True, 0, 0)
                                     End If
 
                                     ' The report is released the same way as the other slips, with
