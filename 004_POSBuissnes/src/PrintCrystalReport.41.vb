@@ -320,8 +320,8 @@ Partial Public Class PrintCrystalReport
             End Try
         End Try
 
-        ' As above, prints one collated copy of pages 1 to 5.
-        Report.PrintToPrinter(1, True, 1, 5)
+        ' As above, prints one collated copy of every page.
+        Report.PrintToPrinter(1, True, 0, 0)
         Report.Close()
         Report.Dispose()
 
