@@ -108,9 +108,8 @@ Partial Public Class PrintCrystalReport
 
         End Try
 
-        ' Prints one collated copy of pages 1 to 5 only. Later pages are never sent to the
-        ' printer.
-        objReportDocument.PrintToPrinter(1, True, 1, 5)
+        ' Prints one collated copy of every page.
+        objReportDocument.PrintToPrinter(1, True, 0, 0)
         Return objReportDocument
 
 
@@ -147,7 +146,7 @@ Partial Public Class PrintCrystalReport
 
         End Try
 
-        objReportDocument.PrintToPrinter(1, True, 1, 5)
+        objReportDocument.PrintToPrinter(1, True, 0, 0)
 
         Return objReportDocument
     End Function
@@ -192,7 +191,7 @@ Partial Public Class PrintCrystalReport
 
         End Try
 
-        objReportDocument.PrintToPrinter(1, True, 1, 5)
+        objReportDocument.PrintToPrinter(1, True, 0, 0)
         Return objReportDocument
 
 
@@ -302,7 +301,7 @@ Partial Public Class PrintCrystalReport
             Catch ex1 As Exception
             End Try
         End Try
-        objReportDocument.PrintToPrinter(1, True, 1, 5)
+        objReportDocument.PrintToPrinter(1, True, 0, 0)
 
         Return objReportDocument
     End Function
@@ -419,7 +418,7 @@ Partial Public Class PrintCrystalReport
             End Try
         End Try
 
-        objReportDocument.PrintToPrinter(1, True, 1, 5)
+        objReportDocument.PrintToPrinter(1, True, 0, 0)
         Return objReportDocument
     End Function
     ''' <summary>
@@ -458,7 +457,7 @@ Partial Public Class PrintCrystalReport
             Catch ex1 As Exception
             End Try
         End Try
-        objReportDocument.PrintToPrinter(1, True, 1, 5)
+        objReportDocument.PrintToPrinter(1, True, 0, 0)
         Return objReportDocument
     End Function
 End Class
