@@ -147,9 +147,8 @@ Partial Public Class PrintCrystalReport
                         cryRpt1.SetParameterValue("HoldNumber", Hold_Table_DataAcces.GetHoldName(_R_TableNumber))
                         cryRpt1.SetParameterValue("CustomerName", _R_CustomerName)
                     End If
-                    ' Prints one collated copy of pages 1 to 5 only. Any slip pages beyond the
-                    ' fifth are not printed.
-                    cryRpt1.PrintToPrinter(1, True, 1, 5)
+                    ' Prints one collated copy of every page.
+                    cryRpt1.PrintToPrinter(1, True, 0, 0)
                 Else
                     ' Each installed printer is asked for the hold items assigned to it. Printers
                     ' with no items get no slip.
@@ -226,7 +225,7 @@ Partial Public Class PrintCrystalReport
                                 End If
 
                             End Try
-                            crystalReport.PrintToPrinter(1, True, 1, 5)
+                            crystalReport.PrintToPrinter(1, True, 0, 0)
                             ' Each per-printer report is closed and disposed inside the loop, so
                             ' only one is open at a time while the next printer is handled.
                             crystalReport.Close()
@@ -289,7 +288,7 @@ Partial Public Class PrintCrystalReport
                         cryRpt1.SetParameterValue("CustomerName", _R_CustomerName)
                     End If
 
-                    cryRpt1.PrintToPrinter(1, True, 1, 5)
+                    cryRpt1.PrintToPrinter(1, True, 0, 0)
                 Else
                     Dim dtAllPrinters As DataTable = dtGetAllPrintersInstalledOnComputer()
                     Dim sortedDt As DataTable = New DataTable()
@@ -348,7 +347,7 @@ Partial Public Class PrintCrystalReport
                                 Catch exP As Exception
                                 End Try
                             End Try
-                            crystalReport.PrintToPrinter(1, True, 1, 5)
+                            crystalReport.PrintToPrinter(1, True, 0, 0)
                             crystalReport.Close()
                             crystalReport.Dispose()
                             GC.Collect()
@@ -405,7 +404,7 @@ Partial Public Class PrintCrystalReport
                         cryRpt1.SetParameterValue("CustomerName", _R_CustomerName)
                     End If
 
-                    cryRpt1.PrintToPrinter(1, True, 1, 5)
+                    cryRpt1.PrintToPrinter(1, True, 0, 0)
                 Else
                     Dim dtAllPrinters As DataTable = dtGetAllPrintersInstalledOnComputer()
                     Dim sortedDt As DataTable = New DataTable()
@@ -478,7 +477,7 @@ Partial Public Class PrintCrystalReport
                                 Catch exP As Exception
                                 End Try
                             End Try
-                            crystalReport.PrintToPrinter(1, True, 1, 5)
+                            crystalReport.PrintToPrinter(1, True, 0, 0)
                             crystalReport.Close()
                             crystalReport.Dispose()
                             GC.Collect()
