@@ -154,7 +154,7 @@ Partial Public Class PrintCrystalReport
             report.PrintOptions.PrinterName = If(A10 <> "", A10, BarcodePrintOption_PrinterA10Name)
         Catch ex As Exception
         End Try
-        report.PrintToPrinter(Math.Max(CInt(Val(NOC)), 1), True, 1, 5)
+        report.PrintToPrinter(Math.Max(CInt(Val(NOC)), 1), True, 0, 0)
         report.Close()
     End Sub
 
@@ -191,7 +191,7 @@ Partial Public Class PrintCrystalReport
             rptIn.PrintOptions.PrinterName = PrintOrderWithTDSPrinterName
         Catch ex As Exception
         End Try
-        rptIn.PrintToPrinter(1, True, 1, 5)
+        rptIn.PrintToPrinter(1, True, 0, 0)
     End Sub
 
     ''' <summary>
