@@ -315,8 +315,8 @@ Partial Public Class PrintCrystalReport
                     Try
                         LineNo = 3365
                         For I As Integer = 0 To NoOfInvoiceCopys - 1
-                            ' One collated copy of pages 1 to 5. Any page past 5 is not printed.
-                            rd.PrintToPrinter(1, True, 1, 5)
+                            ' One collated copy of every page.
+                            rd.PrintToPrinter(1, True, 0, 0)
 
                         Next
                         LineNo = 3369
@@ -328,11 +328,11 @@ Partial Public Class PrintCrystalReport
                 Case OrderType.Delivery
                     ' Unlike take-away, a print error here is not caught and leaves this method.
                     For I As Integer = 0 To PrintTowCopys - 1
-                        rd.PrintToPrinter(1, True, 1, 5)
+                        rd.PrintToPrinter(1, True, 0, 0)
                     Next
 
                 Case Else
-                    rd.PrintToPrinter(1, True, 1, 5)
+                    rd.PrintToPrinter(1, True, 0, 0)
 
             End Select
 
