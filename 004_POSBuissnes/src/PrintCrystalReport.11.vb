@@ -376,11 +376,7 @@ Partial Public Class PrintCrystalReport
                                 ' collection. The data table returned for that printer is disposed
                                 ' as well.
                                 rptHoldFilter.PrintToPrinter(1, True, 0, 0)
-                                CloseReport(HoldCrystalReportsFilter)
-                                CloseReport(HoldCrystalReportsFilterWithOutCustomerId)
-                                CloseReport(HoldCrystalReportsFilterArabic)
-                                rptHoldFilter.Close()
-                                rptHoldFilter.Dispose()
+                                CloseReportDocuments(HoldCrystalReportsFilter, HoldCrystalReportsFilterWithOutCustomerId, HoldCrystalReportsFilterArabic, rptHoldFilter)
                                 System.GC.Collect()
                                 dtHoldItemsFilter.Dispose()
                             End If
@@ -550,11 +546,7 @@ Partial Public Class PrintCrystalReport
                                 End Try
 
                                 rptHoldFilter.PrintToPrinter(1, True, 0, 0)
-                                CloseReport(HoldCrystalReportsFilter)
-                                CloseReport(HoldCrystalReportsFilterArabic)
-                                CloseReport(HoldCrystalReportsFilterWithOutCustomerId)
-                                rptHoldFilter.Close()
-                                rptHoldFilter.Dispose()
+                                CloseReportDocuments(HoldCrystalReportsFilter, HoldCrystalReportsFilterArabic, HoldCrystalReportsFilterWithOutCustomerId, rptHoldFilter)
                                 System.GC.Collect()
                                 dtHoldItemsFilter.Dispose()
                             End If
@@ -739,11 +731,7 @@ Partial Public Class PrintCrystalReport
                                 End Try
 
                                 rptHoldFilter.PrintToPrinter(1, True, 0, 0)
-                                CloseReport(HoldCrystalReportsFilter)
-                                CloseReport(HoldCrystalReportsFilterWithOutCustomerId)
-                                CloseReport(HoldCrystalReportsFilterArabic)
-                                rptHoldFilter.Close()
-                                rptHoldFilter.Dispose()
+                                CloseReportDocuments(HoldCrystalReportsFilter, HoldCrystalReportsFilterWithOutCustomerId, HoldCrystalReportsFilterArabic, rptHoldFilter)
                                 System.GC.Collect()
                                 dtHoldItemsFilter.Dispose()
                             End If
@@ -765,24 +753,13 @@ Partial Public Class PrintCrystalReport
 
             End If
             Finally
-                CloseReport(rptHoldEmpty)
-                CloseReport(HoldCrystalReports)
-                CloseReport(HoldCrystalReportsWithOutCustomerId)
-                CloseReport(HoldCrystalReportsArabic)
+                CloseReportDocuments(rptHoldEmpty, HoldCrystalReports, HoldCrystalReportsWithOutCustomerId, HoldCrystalReportsArabic)
             End Try
         Catch ex As Exception
 
         End Try
 
 
-    End Sub
-
-    Private Shared Sub CloseReport(ByVal rpt As ReportDocument)
-        Try
-            rpt.Close()
-            rpt.Dispose()
-        Catch
-        End Try
     End Sub
 
 End Class
