@@ -56,6 +56,7 @@ Partial Public Class PrintCrystalReport
                                 ' Each ticket builds its own ReportDocument, so parameters set
                                 ' for one printer do not carry into the next.
                                 Dim Crp_Invoices As New ReportDocument
+                                Try
 
                                 ' A value of 1 selects the English report; any other value
                                 ' selects the Arabic one. The paths are relative, so they
@@ -171,11 +172,13 @@ Partial Public Class PrintCrystalReport
                                         ' the name can sit inside a quoted WQL string. The
                                         ' percent signs on both sides make this a contains
                                         ' match, not an exact one.
-                                        Dim oMs2 = New ManagementObjectSearcher("Select * from Win32_Printer where name like '%" + Replace(Replace(SharedModule.PrintOrderWithTDSPrinterName, "\", "\\"), "'", "\'") + "%'")
-                                        Dim oCollection2 As ManagementObjectCollection = oMs2.Get()
-                                        For Each oItem As ManagementObject In oCollection2
-                                            Crp_Invoices.PrintOptions.PrinterName = oItem("name")
-                                        Next
+                                        Using oMs2 = New ManagementObjectSearcher("Select * from Win32_Printer where name like '%" + Replace(Replace(SharedModule.PrintOrderWithTDSPrinterName, "\", "\\"), "'", "\'") + "%'")
+                                            Using oCollection2 As ManagementObjectCollection = oMs2.Get()
+                                                For Each oItem As ManagementObject In oCollection2
+                                                    Crp_Invoices.PrintOptions.PrinterName = oItem("name")
+                                                Next
+                                            End Using
+                                        End Using
 
                                     Catch ex2 As Exception
                                     End Try
@@ -196,8 +199,10 @@ Partial Public Class PrintCrystalReport
                                 ' loads another one. InvoicesReportInformations is disposed
                                 ' here, yet the same object is passed again for the next
                                 ' printer.
-                                Crp_Invoices.Close()
-                                Crp_Invoices.Dispose()
+                                Finally
+                                    Crp_Invoices.Close()
+                                    Crp_Invoices.Dispose()
+                                End Try
                                 GC.Collect()
                                 InvoicesReportInformations.Dispose()
                             End If
@@ -419,12 +424,10 @@ Partial Public Class PrintCrystalReport
                                     InvoicesReportInformations.Dispose()
                                 End If
                             Else
-                                ' Same rule as for primary printers, but the comparison is
-                                ' with the previous row's Secondary_Printer, even when that
-                                ' row printed through its primary printer. A row whose
-                                ' secondary printer matches the row above is skipped, whatever
-                                ' printer the row above actually used.
-                                If dtSubCategory.Rows(i)("Secondary_Printer").ToString <> dtSubCategory.Rows(i - 1)("Secondary_Printer").ToString Then
+                                ' Same rule as for primary printers: a row whose secondary
+                                ' printer matches the row above is skipped only when the row
+                                ' above also printed through its secondary printer.
+                                If dtSubCategory.Rows(i - 1)("Sub_Cat_Printer").ToString <> "" OrElse dtSubCategory.Rows(i)("Secondary_Printer").ToString <> dtSubCategory.Rows(i - 1)("Secondary_Printer").ToString Then
                                     Dim nTotalItem As Integer = 0
                                     Get_LastInvoiceInformation(nMaxInvoice, InvoicesReportInformations, PosNo, "", dtSubCategory.Rows(i)("Secondary_Printer").ToString, -1, nTotalItem, r_CompID, r_BranchID)
                                     If InvoicesReportInformations.Rows.Count > 0 Then
