@@ -532,7 +532,7 @@ Partial Public Class PrintCrystalReport
                                     End If
 
                                     Report.SetParameterValue("OrderNumber", nnOrderNum)
-                                    Report.SetParameterValue("PrinterName", Sub_Cat_Inf.Rows(i)("Sub_Cat_Printer").ToString)
+                                    Report.SetParameterValue("PrinterName", Sub_Cat_Inf.Rows(i)("Secondary_Printer").ToString)
 
                                     If OrderNumberingMethod = 0 And nTableNumber <> -1 Then
                                         If PrintOrderWithTDSLanguage = 1 Then
@@ -684,7 +684,7 @@ Partial Public Class PrintCrystalReport
                                         End If
 
                                         Report.SetParameterValue("OrderNumber", nnOrderNum)
-                                        Report.SetParameterValue("PrinterName", Sub_Cat_Inf.Rows(i)("Sub_Cat_Printer").ToString)
+                                        Report.SetParameterValue("PrinterName", Sub_Cat_Inf.Rows(i)("Secondary_Printer").ToString)
 
                                         If OrderNumberingMethod = 0 And nTableNumber <> -1 Then
                                             If PrintOrderWithTDSLanguage = 1 Then
