@@ -27,10 +27,14 @@ Partial Public Class PrintCrystalReport
             report.SetDataSource(dt)
         End Try
 
-        ' A cashier filter takes the name from the first result row, so an empty result throws
-        ' here. -1 means all cashiers.
+        ' A cashier filter takes the name from the first result row, or shows the cashier number
+        ' when there are no rows. -1 means all cashiers.
         If CasherID <> -1 Then
-            report.SetParameterValue("Cashier", " Cashier:" & dt.Rows(0)("User_Full_Name"))
+            If dt.Rows.Count > 0 Then
+                report.SetParameterValue("Cashier", " Cashier:" & dt.Rows(0)("User_Full_Name"))
+            Else
+                report.SetParameterValue("Cashier", " Cashier:" & CasherID)
+            End If
         Else
             report.SetParameterValue("Cashier", "Cashier: All Users")
 
@@ -62,7 +66,7 @@ Partial Public Class PrintCrystalReport
         Dim CountOfDileveryOrder As DataTable
         CountOfDileveryOrder = POSDataAccess.SalesReportMakerDataAcces.CountOfDeliveryOrder(StartDate, EndDate, CasherID, PointNumber, StartTime, EndTime, r_CompID, r_BranchID)
         report.SetParameterValue("TheCostOfDelivery", TheCostOfDelivery)
-        report.SetParameterValue("CountOfDileveryOrder", CountOfDileveryOrder)
+        report.SetParameterValue("CountOfDileveryOrder", If(CountOfDileveryOrder.Rows.Count > 0, CountOfDileveryOrder.Rows(0)(0), 0))
         ' Setting PrinterName throws when the configured name is not an exact installed printer.
         ' The fallback then searches WMI for any printer whose name contains it.
         Try
@@ -143,12 +147,12 @@ Partial Public Class PrintCrystalReport
         dt = POSDataAccess.SalesReportMakerDataAcces.StaffMealsInfoForReport(StartDat, EndDat, UserId, UserNames)
 
         Dim crystalReport As ReportDocument = New ReportDocument()
-        ' Here a value of 1 loads the file named with "Ar", while other values load the one
-        ' without it.
+        ' Here a value of 1 loads the file without "Ar", while other values load the one
+        ' named with it.
         If LanguageOfReportInSalesReportPage = 1 Then
-            crystalReport.Load("Rpt\CrystalReportStaffMealsAr.rpt")
-        Else
             crystalReport.Load("Rpt\CrystalReportStaffMeals.rpt")
+        Else
+            crystalReport.Load("Rpt\CrystalReportStaffMealsAr.rpt")
         End If
 
 
@@ -196,9 +200,9 @@ Partial Public Class PrintCrystalReport
         Dim crystalReport As ReportDocument = New ReportDocument()
 
         If LanguageOfReportInSalesReportPage = 1 Then
-            crystalReport.Load("Rpt\CrystalReportReturnProductsAr.rpt")
-        Else
             crystalReport.Load("Rpt\CrystalReportReturnProductsEn.rpt")
+        Else
+            crystalReport.Load("Rpt\CrystalReportReturnProductsAr.rpt")
         End If
         Try
             crystalReport.VerifyDatabase()
@@ -369,7 +373,7 @@ Partial Public Class PrintCrystalReport
         CountOfDileveryOrder = POSDataAccess.SalesReportMakerDataAcces.CountOfDeliveryOrder(StartDate, EndDate, -1, POSDataAccess.SharedModule.PointNumber, StartTime, EndTime, r_CompID, r_BranchID)
         report.SetDataSource(dt)
         report.SetParameterValue("DeliveryValue", DeliveryValueInGeneral)
-        report.SetParameterValue("DeliveryCount", CountOfDileveryOrder)
+        report.SetParameterValue("DeliveryCount", If(CountOfDileveryOrder.Rows.Count > 0, CountOfDileveryOrder.Rows(0)(0), 0))
         Return report
 
 
