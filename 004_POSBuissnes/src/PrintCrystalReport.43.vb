@@ -26,9 +26,12 @@ Partial Public Class PrintCrystalReport
         Catch ex As Exception
         End Try
         objReportDocument.SetDataSource(dtsAllTable)
-        ' Row 0 is read for the cashier name, so an empty result table throws here and no report
-        ' is returned.
-        objReportDocument.SetParameterValue("Cashier", dtsAllTable.Rows(0).Item("User_Full_Name"))
+        ' Row 0 is read for the cashier name. An empty result table leaves the name blank.
+        If dtsAllTable.Rows.Count > 0 Then
+            objReportDocument.SetParameterValue("Cashier", dtsAllTable.Rows(0).Item("User_Full_Name"))
+        Else
+            objReportDocument.SetParameterValue("Cashier", "")
+        End If
         objReportDocument.SetParameterValue("PointNumber", PointNumber)
         objReportDocument.SetParameterValue("FromDate", StartDate)
         objReportDocument.SetParameterValue("ToDate", EndDate)
