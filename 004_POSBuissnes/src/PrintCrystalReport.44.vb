@@ -83,8 +83,9 @@ Partial Public Class PrintCrystalReport
             Else
                 ds2 = Product.AvaragP(DS.Tables(0).Rows(i)("StoreNo"), DS.Tables(0).Rows(i)("P_ID"))
             End If
-            ' Rows with no average-cost result keep the avgNew value the query returned.
-            If ds2.Tables(0).Rows.Count > 0 Then
+            ' Rows with no average-cost result, or with a zero or null SQty, keep the avgNew value
+            ' the query returned.
+            If ds2.Tables(0).Rows.Count > 0 AndAlso Not IsDBNull(ds2.Tables(0).Rows(0)("SQty")) AndAlso CDec(ds2.Tables(0).Rows(0)("SQty")) <> 0 Then
                 ' The average cost is SCQTY divided by SQty, kept as text with three decimals; for
                 ' example, 125 / 50 gives "2.500". Only the first row of the result is used.
                 DS.Tables(0).Rows(i)("avgNew") = Format((ds2.Tables(0).Rows(0)("SCQTY") / ds2.Tables(0).Rows(0)("SQty")), "0.000")
