@@ -220,17 +220,19 @@ Partial Public Class PrintCrystalReport
             ' The range is built by joining date and time text and parsing it with CDate, so both
             ' parts must parse under the current culture. Only the branch filters these totals,
             ' not the cashier or point.
-            TotalDiscount = SalesReportMakerDataAcces.DiscountTotalSales(CDate(StartDate.ToString & " " & StartTime.ToString), CDate(EndDate.ToString & " " & EndTime.ToString), BranchNo)
+            Dim FromTimeText As String = If(StartTime.ToString.Trim <> ":", StartTime.ToString, "00:00")
+            Dim ToTimeText As String = If(EndTime.ToString.Trim <> ":", EndTime.ToString, If(StartDate < Date.Now, "23:59", Date.Now.ToString("HH:mm")))
+            TotalDiscount = SalesReportMakerDataAcces.DiscountTotalSales(CDate(StartDate.ToString & " " & FromTimeText), CDate(EndDate.ToString & " " & ToTimeText), BranchNo)
             ' Subreport indexes 0, 1 and 2 must be the discount, service and tax subreports, in
             ' that order, in both non-close-cash templates.
             objectReportDocument.Subreports(0).SetDataSource(TotalDiscount)
 
             Dim TotalService As DataTable
-            TotalService = SalesReportMakerDataAcces.ServiceTotalSales(CDate(StartDate.ToString & " " & StartTime.ToString), CDate(EndDate.ToString & " " & EndTime.ToString), BranchNo)
+            TotalService = SalesReportMakerDataAcces.ServiceTotalSales(CDate(StartDate.ToString & " " & FromTimeText), CDate(EndDate.ToString & " " & ToTimeText), BranchNo)
             objectReportDocument.Subreports(1).SetDataSource(TotalService)
 
             Dim dttax As DataTable
-            dttax = SalesReportMakerDataAcces.printtaxreportNewFullTime(CDate(StartDate.ToString & " " & StartTime.ToString), CDate(EndDate.ToString & " " & EndTime.ToString), BranchNo)
+            dttax = SalesReportMakerDataAcces.printtaxreportNewFullTime(CDate(StartDate.ToString & " " & FromTimeText), CDate(EndDate.ToString & " " & ToTimeText), BranchNo)
             objectReportDocument.Subreports(2).SetDataSource(dttax)
 
         End If
