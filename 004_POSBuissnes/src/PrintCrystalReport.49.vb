@@ -112,7 +112,7 @@ End Class
 ''' </summary>
 Public Class programsettings
     Public Shared Function SaveSetting(ByVal point, ByVal status, ByVal id, ByVal pasword, ByVal CompID, ByVal BranchID) As Boolean
-        ProgramSettingsDataAcces.SaveSetting(point, status, id, pasword, CompID, BranchID)
+        Return ProgramSettingsDataAcces.SaveSetting(point, status, id, pasword, CompID, BranchID)
     End Function
     Public Shared Function GetAllSettings(ByVal pointNo, ByVal CompID, ByVal BranchID) As Array
         Return ProgramSettingsDataAcces.GetAllSettings(pointNo, CompID, BranchID)
@@ -213,17 +213,16 @@ Public Class programsettings
             Cm.Parameters.AddWithValue("@CommissionValue", CommissionValue)
 
             Dim ReturnValue As Integer
-            ' The direction has to be set before the command runs, or the parameter is sent as an
-            ' input.
-            Cm.Parameters.AddWithValue("ReturnValue", ReturnValue)
-            Cm.Parameters("ReturnValue").Direction = ParameterDirection.ReturnValue
-            Cn.Open()
-            Cm.ExecuteNonQuery()
-            ' The ReturnValue parameter is only read after ExecuteNonQuery, and its Integer value
-            ' becomes True when nonzero.
-            ReturnValue = Cm.Parameters("ReturnValue").Value
-            If Cn.State = ConnectionState.Open Then Cn.Close()
-            Return ReturnValue
+            Try
+                Cn.Open()
+                ' ExecuteNonQuery gives the number of rows inserted, and this Integer value
+                ' becomes True when nonzero.
+                ReturnValue = Cm.ExecuteNonQuery()
+                If Cn.State = ConnectionState.Open Then Cn.Close()
+                Return ReturnValue
+            Finally
+                Cn.Dispose()
+            End Try
         Catch ex As Exception
         End Try
     End Function
@@ -263,7 +262,8 @@ Public Class programsettings
             Cm.CommandText = " update Credit_Authorize set TransactionKey=@TransactionKey " &
                 ",ApiLoginID=@ApiLoginID, " &
             " DeducationCommission =@DeducationCommission,IsActive=@IsActive, " &
-                "  CommissionValue=@CommissionValue "
+                "  CommissionValue=@CommissionValue " &
+                " where Process_ID=@Process_ID and PaymentID=@PaymentID "
 
 
             Cm.Parameters.AddWithValue("@TransactionKey", TransactionKey)
@@ -271,9 +271,15 @@ Public Class programsettings
             Cm.Parameters.AddWithValue("@DeducationCommission", DeducationCommission)
             Cm.Parameters.AddWithValue("@CommissionValue", CommissionValue)
             Cm.Parameters.AddWithValue("@IsActive", IsActive)
-            Cn.Open()
-            Cm.ExecuteNonQuery()
-            If Cn.State = ConnectionState.Open Then Cn.Close()
+            Cm.Parameters.AddWithValue("@Process_ID", ProcessingID)
+            Cm.Parameters.AddWithValue("@PaymentID", PaymentID)
+            Try
+                Cn.Open()
+                Cm.ExecuteNonQuery()
+                If Cn.State = ConnectionState.Open Then Cn.Close()
+            Finally
+                Cn.Dispose()
+            End Try
             ' True only means the statement ran without an exception. It says nothing about how
             ' many rows changed.
             Flag = True
