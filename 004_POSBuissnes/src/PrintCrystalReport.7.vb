@@ -175,7 +175,7 @@ Partial Public Class PrintCrystalReport
 
         Dim DT1 As DataTable
         DT1 = SalesReportMakerDataAcces.CountOfDeliveryOrder(StartDate, EndDate, CasherID, PointNumber, StartTime, EndTime, r_CompID, r_BranchID)
-        Report.SetParameterValue("CountOfDileveryOrder", DeliveryValue)
+        Report.SetParameterValue("CountOfDileveryOrder", DT1.Rows(0)(0))
 
         Report.SetParameterValue("TotalReturnsValue", TotalReturnsValue)
         If CompanyIncludeTax = False Then
