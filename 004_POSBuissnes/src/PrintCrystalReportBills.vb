@@ -27,7 +27,7 @@ Partial Public Class PrintCrystalReport
 
         ' Settings are read by fixed position: 137, 199 and 206 are used below, so the array must
         ' hold at least 207 entries.
-        Dim allsetting() As String = programsettings.GetAllSettings(PointNumber, r_CompID, r_BranchID)
+        Dim allsetting() As String = programsettings.GetAllSettings(point_No, CompID, BranchID)
         'If we have a cashirer who can print the same invoice more than one time .
         If CurrentorderNumber > CInt(allsetting(199)) And CInt(allsetting(199)) <> 0 Then
 
@@ -40,10 +40,12 @@ Partial Public Class PrintCrystalReport
         ' rd is replaced by whichever layout is chosen below. If the choice fails or returns no
         ' rows, it stays this blank document, and that is what gets closed at the end.
         Dim rd As New ReportDocument
+        Dim blankRd As ReportDocument = rd
         Dim DetailsOfInvoiceAr As New DetailsOfInvoiceArabic
         Dim DetailsOfInvoiceNUAr As New DetailsOfInvoiceArabicNU
         Dim DetailsOfInvoiceAr4 As New DetailsOfInvoiceArabicA4
         Dim DetailsOfInvoiceNUAr4 As New DetailsOfInvoiceArabicNUA4
+        Try
         Try
 
             ' Rows(0) throws when the query returns no rows. The Catch below absorbs it, and the
@@ -244,13 +246,13 @@ Partial Public Class PrintCrystalReport
                 rd.SetParameterValue("TotalPoints", "0")
                 ' allsetting(137) = 1 turns on loyalty points.
                 If allsetting(137) = 1 Then
-                    ' The point card is looked up by CustCard, not by the invoice's PointsCard.
-                    ' Rows(0) below throws if that lookup returns no rows, and the Catch below
-                    ' handles it.
-                    Dim dtPoint As DataTable = Invoice.GetPointCard(CustCard)
                     ' DBNull is tested before ToString, so an invoice with no card prints zero
                     ' points.
                     If dtinvoice.Rows(0).Item("PointsCard") IsNot DBNull.Value AndAlso Not String.IsNullOrEmpty(dtinvoice.Rows(0).Item("PointsCard").ToString) Then
+                        ' The point card is looked up by the invoice's PointsCard.
+                        ' Rows(0) below throws if that lookup returns no rows, and the Catch below
+                        ' handles it.
+                        Dim dtPoint As DataTable = Invoice.GetPointCard(dtinvoice.Rows(0).Item("PointsCard"))
                         Dim totalPoint = ""
                         totalPoint = GetCustomerPoint(dtinvoice.Rows(0).Item("PointsCard"), dtinvoice.Rows(0).Item("Cust_ID"), r_CompID, r_BranchID)
                         rd.SetParameterValue("TotalPoints", totalPoint)
@@ -339,10 +341,11 @@ Partial Public Class PrintCrystalReport
 
         End If
 
-        rd.Close()
-        rd.Dispose()
+        Finally
+        CloseReportDocuments(rd, blankRd, DetailsOfInvoiceAr, DetailsOfInvoiceNUAr, DetailsOfInvoiceAr4, DetailsOfInvoiceNUAr4)
         GC.Collect()
         dtinvoice.Dispose()
+        End Try
     End Sub
 
 End Class
