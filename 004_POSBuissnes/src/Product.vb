@@ -156,7 +156,7 @@ Public Class Product
             Return _pPrice3
         End Get
     End Property
-    Public ReadOnly Property pCurrentQty() As Integer
+    Public ReadOnly Property pCurrentQty() As Double
         Get
             Return _pCurrentQty
         End Get
@@ -192,17 +192,17 @@ Public Class Product
             Return _pPoints
         End Get
     End Property
-    Public ReadOnly Property P_Services() As Integer
+    Public ReadOnly Property P_Services() As Double
         Get
             Return _P_Services
         End Get
     End Property
-    Public ReadOnly Property P_Discount() As Integer
+    Public ReadOnly Property P_Discount() As Double
         Get
             Return _P_Discount
         End Get
     End Property
-    Public ReadOnly Property P_EDesc() As Integer
+    Public ReadOnly Property P_EDesc() As String
         Get
             Return _P_EDesc
         End Get
@@ -217,7 +217,7 @@ Public Class Product
             Return _P_IsVisible
         End Get
     End Property
-    Public ReadOnly Property P_ImagePath() As Integer
+    Public ReadOnly Property P_ImagePath() As String
         Get
             Return _P_ImagePath
         End Get
@@ -235,12 +235,12 @@ Public Class Product
         End Get
     End Property
 
-    Public ReadOnly Property UpperDiscount() As Integer
+    Public ReadOnly Property UpperDiscount() As Double
         Get
             Return _UpperDiscount
         End Get
     End Property
-    Public ReadOnly Property firstCost() As Integer
+    Public ReadOnly Property firstCost() As Double
         Get
             Return _firstCost
         End Get
@@ -251,17 +251,17 @@ Public Class Product
     Friend Shared Function Get_InformationProduct(ByVal barcode As String, ByVal compId As Integer, ByVal branchId As Integer) As DataTable
         Return ProductData.Get_InformationProduct(barcode, compId, branchId)
     End Function
-    Public ReadOnly Property lastcost() As Integer
+    Public ReadOnly Property lastcost() As Double
         Get
             Return _lastcost
         End Get
     End Property
-    Public ReadOnly Property LowerCost() As Integer
+    Public ReadOnly Property LowerCost() As Double
         Get
             Return _LowerCost
         End Get
     End Property
-    Public ReadOnly Property HeightCost() As Integer
+    Public ReadOnly Property HeightCost() As Double
         Get
             Return _HeightCost
         End Get
@@ -617,11 +617,9 @@ Public Class Product
     'Helper Update Current Quantity item=Purchase
     Public Shared Function UpdateCurrentQuantityProduct(ByVal p_BarCode As String,
                                       ByVal P_Current_Qnty As Double, ByVal StoreNo As Integer, ByVal LastCost As Double, ByVal CompID As Integer, ByVal BranchID As Integer)
-        ' CInt rounds the quantity to a whole number before it reaches the data layer, and halves
-        ' go to the even neighbour: 2.5 becomes 2, 3.5 becomes 4 and 2.4 becomes 2.
-        ' UpdateStartQtyProduct passes its Double through unrounded.
+        ' The quantity reaches the data layer unrounded, as in UpdateStartQtyProduct.
         Return ProductData.UpdateCurrentQuantityProduct(p_BarCode,
-                                                       CInt(P_Current_Qnty), StoreNo, LastCost, CompID, BranchID)
+                                                       P_Current_Qnty, StoreNo, LastCost, CompID, BranchID)
     End Function
     'Helper Update Start Quantity 
     Public Shared Function UpdateStartQtyProduct(ByVal p_BarCode As String,
