@@ -22,7 +22,7 @@ Public Class RelatedMaterialOfProduct
     End Property
 
 
-    Private Quntity As String
+    Private Quntity As Double
     ReadOnly Property _Quntity() As Double
         Get
             Return Quntity
