@@ -758,7 +758,7 @@ Public Class SettingsPrograme
 
                 If dt.Rows(I)("ID") = 50 Then
                     If dt.Rows(I)("Status").Equals(DBNull.Value) Then
-                        SharedModule.BarcodePrintOption_PrinterA10Name = dt.Rows(I)("Status")
+                        SharedModule.BarcodePrintOption_PrinterA10Name = dt.Rows(I)("Status").ToString()
                     Else
 
                         If dt.Rows(I)("Status").ToString().Trim() = "" Then
@@ -809,6 +809,7 @@ Public Class SettingsPrograme
         For i = 0 To dtAllSetting.Rows.Count - 1
             SettingsProgrameDataAcces.InsertNewSetting(dtAllSetting.Rows(i)("PointNumber"), dtAllSetting.Rows(i)("ID"), dtAllSetting.Rows(i)("Description"), dtAllSetting.Rows(i)("Status"), dtAllSetting.Rows(i)("Password"))
         Next
+        Return True
     End Function
     ''' <summary>
     ''' Builds the row set that UpdateSettingOfPoint writes. It reads the current property values,
