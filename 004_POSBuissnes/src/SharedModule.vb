@@ -161,6 +161,7 @@ Module SharedModule
             ' Only the first line is used as the connection string. An empty file yields Nothing
             ' here.
             conString = sr.ReadLine()
+            sr.Close()
             ' Settings are scoped by PrintCrystalReport.r_CompID and r_BranchID, so both must be
             ' set before this runs or another branch's settings are loaded.
             Dim strsetting As String() = programsettings.GetAllSettings(conString, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
