@@ -13,10 +13,10 @@ Public Class ShortcutItems
         Return ShortcutItemsObj.ShorcutItems_Insert(ShortcutGroup_ID, ItemId, ItemQty, RowIndex)
     End Function
     Public Function ShortcutItems_Update(ByVal ShortcutGroup_ID, ByVal ItemId, ByVal ItemQty) As Boolean
-        ShortcutItemsObj.ShorcutItems_Update(ShortcutGroup_ID, ItemId, ItemQty)
+        Return ShortcutItemsObj.ShorcutItems_Update(ShortcutGroup_ID, ItemId, ItemQty) = POSDataAccess.ShortcutItems.SaveType.Upadte
     End Function
     Public Function ShortcutItems_Delete(ByVal ShortcutGroup_ID) As Integer
-        ShortcutItemsObj.ShorcutItems_Delete(ShortcutGroup_ID)
+        Return ShortcutItemsObj.ShorcutItems_Delete(ShortcutGroup_ID)
     End Function
     Public Function ShortcutItems_Search(ByVal MyWhere As String, ByVal MyOrder As String) As DataSet
         Return ShortcutItemsObj.ShorcutItems_Search(MyWhere, MyOrder)
