@@ -143,8 +143,9 @@ Public Class Store
     End Function
 
     ''' <summary>
-    ''' Returns True only when the first row for the store has SalesStore set. A missing store, a
-    ''' null flag or any query error ends in the empty Catch, and the function then returns False.
+    ''' Returns True only when the first row for the store has SalesStore set. A missing store or a
+    ''' null flag ends in the empty Catch, and the function then returns False. A database error is
+    ''' passed on to the caller.
     ''' </summary>
     Public Shared Function CheckStoreNo(ByVal StoreNo) As Boolean
 
@@ -168,6 +169,8 @@ Public Class Store
                 Return False
             End If
 
+        Catch ex As SqlException
+            Throw
         Catch ex As Exception
         Finally
             ' Finally also runs after the Return statements, so all four objects are disposed on
