@@ -140,7 +140,7 @@ Public Class Supplier
         _ShowUnbiddenValue = ShowUnbiddenValue
         _DebtCount = DebtCount
         _Acc = Acc
-        _AccountDetaiSalesMan = 0
+        _AccountDetaiSalesMan = CInt(Val(AccountDetaiSalesMan))
         _Cust_Max = Cust_Max
         _AccountDetaiAge = AccountDetaiAge
         _AccountDetaiNotes = AccountDetaiNotes
