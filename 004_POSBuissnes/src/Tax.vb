@@ -23,23 +23,23 @@ Public Class Tax
         End Get
     End Property
 
-    Public ReadOnly Property TaxARDesc() As Integer
+    Public ReadOnly Property TaxARDesc() As String
         Get
             Return _TaxARDesc
         End Get
     End Property
 
-    Public ReadOnly Property TAXEnDesc() As Integer
+    Public ReadOnly Property TAXEnDesc() As String
         Get
             Return _TAXEnDesc
         End Get
     End Property
-    Public ReadOnly Property TAXPerc() As Integer
+    Public ReadOnly Property TAXPerc() As Double
         Get
             Return _TAXPerc
         End Get
     End Property
-    Public ReadOnly Property CBISActive() As Integer
+    Public ReadOnly Property CBISActive() As Boolean
         Get
 
             Return _CBISActive
