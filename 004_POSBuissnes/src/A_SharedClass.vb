@@ -316,6 +316,7 @@ Public Class A_SharedClass
             ''Customer Information
             ''Get customer Info .................
             TaxObject.paymentType = dtInvoiceMaster.Rows(0).Item("PayType")
+            TaxObject.buyerTaxFree = False
             TaxObject.buyerName = Customer.GetCustomerInformations_ByID(CInt(dtInvoiceMaster.Rows(0).Item("CustomerNo")), companyInfo.compId, companyInfo.branchId).Tables(0).Rows(0).Item("Cust_Name")
             TaxObject.Notes = "Notes"
             TaxObject.counterInvoice = dtInvoiceMaster.Rows(0).Item("Master_No")

@@ -729,8 +729,7 @@ Public Class TransferInvoiceToTax
 
                 Dim ItmTaxTypeID As String = ""
 
-                ' For a tax-free buyer only the category code changes. ItemTaxAmount below still
-                ' uses the row's Tax_Per.
+                ' For a tax-free buyer the category is Z and ItemTaxAmount below is 0.
                 If _buyerTaxFree Then
                     ItmTaxTypeID = "Z"
                 Else
@@ -746,7 +745,7 @@ Public Class TransferInvoiceToTax
                 ItemInvoiceAmount = _dtInvoiceDetails.Rows(i)("Qty") * _dtInvoiceDetails.Rows(i)("Sell_Price")
                 ItemDiscountAmount = ItemInvoiceAmount * (_dtInvoiceDetails.Rows(i)("discount_Per"))
                 SumNetItemInvoice = ItemInvoiceAmount - ItemDiscountAmount
-                ItemTaxAmount = SumNetItemInvoice * Tax_Per
+                ItemTaxAmount = If(_buyerTaxFree, 0D, SumNetItemInvoice * Tax_Per)
                 ' Line total including tax, written as RoundingAmount: 9 + 1.44 = 10.44 for the
                 ' example row.
                 RoundingAmount = SumNetItemInvoice + ItemTaxAmount
@@ -808,8 +807,8 @@ Public Class TransferInvoiceToTax
 
                 Dim Percent As XmlElement = xmlDoc.CreateElement("cbc", "Percent", cbc)
                 ' CInt rounds half to even, so a Tax_Per of 0.165 gives 16 here.
-                ' TaxTotalForInvoiceReturn writes 16.5 for the same rate.
-                Percent.InnerText = CInt(_dtInvoiceDetails.Rows(i)("Tax_Per") * 100)
+                ' TaxTotalForInvoiceReturn writes 16.5 for the same rate. A Z line is at 0.
+                Percent.InnerText = If(_buyerTaxFree, 0, CInt(_dtInvoiceDetails.Rows(i)("Tax_Per") * 100))
 
                 TaxCategory.AppendChild(Percent)
 
@@ -1258,8 +1257,8 @@ Public Class TransferInvoiceToTax
 
             SumInvoiceBeforeTax = Get_SumInvoiceBeforeTax()
 
-            ' Writes one TaxSubtotal per row. TaxableAmount is the same whole-invoice gross in
-            ' each subtotal, while TaxAmount is that row's tax.
+            ' Writes one TaxSubtotal per row. TaxableAmount is that row's net after discount, and
+            ' TaxAmount is that row's tax.
             For i As Integer = 0 To _dtInvoiceDetails.Rows.Count - 1
 
                 Dim TaxSubtotal As XmlElement = xmlDoc.CreateElement("cac", "TaxSubtotal", cac)
@@ -1268,7 +1267,7 @@ Public Class TransferInvoiceToTax
                 Dim Currency1 As XmlAttribute = xmlDoc.CreateAttribute("currencyID")
                 Currency1.Value = "JO"
                 TaxableAmount.Attributes.Append(Currency1)
-                TaxableAmount.InnerText = Decimal.Round(SumInvoiceBeforeTax, 9)
+                TaxableAmount.InnerText = Decimal.Round(CDec(_dtInvoiceDetails.Rows(i)("Qty") * _dtInvoiceDetails.Rows(i)("Sell_Price") * (1 - _dtInvoiceDetails.Rows(i)("discount_Per"))), 9)
                 TaxSubtotal.AppendChild(TaxableAmount)
 
                 ItemInvoiceAmount = _dtInvoiceDetails.Rows(i)("Qty") * _dtInvoiceDetails.Rows(i)("Sell_Price")
@@ -1276,7 +1275,7 @@ Public Class TransferInvoiceToTax
                 SumNetItemInvoice = ItemInvoiceAmount - ItemDiscountAmount
                 ' TotalRoundingAmount holds this row's tax on its discounted amount (9 * 0.16 =
                 ' 1.44 in the example), not a running total.
-                TotalRoundingAmount = SumNetItemInvoice * _dtInvoiceDetails.Rows(i)("Tax_Per")
+                TotalRoundingAmount = If(_buyerTaxFree, 0D, SumNetItemInvoice * _dtInvoiceDetails.Rows(i)("Tax_Per"))
 
                 ''----------------------------------------------------------------
                 Dim TaxAmount1 As XmlElement = xmlDoc.CreateElement("cbc", "TaxAmount", cbc)
@@ -1365,7 +1364,7 @@ Public Class TransferInvoiceToTax
             ItemInvoiceAmount = _dtInvoiceDetails.Rows(i)("Qty") * _dtInvoiceDetails.Rows(i)("Sell_Price")
             ItemDiscountAmount = ItemInvoiceAmount * (_dtInvoiceDetails.Rows(i)("discount_Per"))
             PriceAfterDiscount = ItemInvoiceAmount - ItemDiscountAmount
-            CalculTaxAmount = PriceAfterDiscount * _dtInvoiceDetails.Rows(i)("Tax_Per")
+            CalculTaxAmount = If(_buyerTaxFree, 0D, PriceAfterDiscount * _dtInvoiceDetails.Rows(i)("Tax_Per"))
 
             TotalTaxAmount = TotalTaxAmount + CalculTaxAmount
 
@@ -1395,7 +1394,7 @@ Public Class TransferInvoiceToTax
             ItemInvoiceAmount = _dtInvoiceDetails.Rows(i)("Qty") * _dtInvoiceDetails.Rows(i)("Sell_Price")
             ItemDiscountAmount = ItemInvoiceAmount * (_dtInvoiceDetails.Rows(i)("discount_Per"))
             PriceAfterDiscount = ItemInvoiceAmount - ItemDiscountAmount
-            CalculTaxAmount = PriceAfterDiscount * _dtInvoiceDetails.Rows(i)("Tax_Per")
+            CalculTaxAmount = If(_buyerTaxFree, 0D, PriceAfterDiscount * _dtInvoiceDetails.Rows(i)("Tax_Per"))
             TotalPriceAfterTax = PriceAfterDiscount + CalculTaxAmount
             SumPriceItem(i) = TotalPriceAfterTax
             TotalDiscountAmount = TotalDiscountAmount + ItemDiscountAmount
@@ -1536,11 +1535,13 @@ Public Class TransferInvoiceToTax
 
         Try
 
-            ' EncodingXMLData yields Nothing when the file cannot be read, which is serialized as
-            ' "invoice": null and still posted. If output.json cannot be written,
-            ' CreateJsonFileFromBase64String yields Nothing. GetBytes then throws an exception the
-            ' WebException handler does not catch.
+            ' EncodingXMLData yields Nothing when the file cannot be read, and then nothing is
+            ' posted. If output.json cannot be written, CreateJsonFileFromBase64String still
+            ' returns the JSON text.
             Dim xmlBase64Encoding As String = EncodingXMLData(xmlFilePath)
+            If xmlBase64Encoding Is Nothing Then
+                Return False
+            End If
 
             ' The body is {"invoice": "<Base64 of the file bytes>"}. The saved file is sent byte
             ' for byte, XML declaration included.
@@ -1628,12 +1629,12 @@ Public Class TransferInvoiceToTax
             ' a Preparing method.
             File.WriteAllText(strFilePath, jsonString)
 
-            ' Not reached when the write fails; the function then ends without a Return and yields
-            ' Nothing.
+            ' Not reached when the write fails; the Catch then returns the same JSON text.
             Return jsonString
 
         Catch ex As Exception
             Debug.Print("Create JsonFile From Base64String :  " & ex.Message)
+            Return JsonConvert.SerializeObject(New Dictionary(Of String, String) From {{"invoice", base64String}}, Newtonsoft.Json.Formatting.Indented)
         End Try
 
     End Function

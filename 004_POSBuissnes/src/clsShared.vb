@@ -245,8 +245,8 @@ Public Class clsShared
         Return _stPointInfo
     End Function
     ''' <summary>
-    ''' Reads its header from return columns (Master_No, Return_Date, PayType, CustomerNo). It does
-    ''' not set buyerTaxFree or IncomeInvoice, unlike FillObjectTransferTax.
+    ''' Reads its header from return columns (Master_No, Return_Date, PayType, CustomerNo). It sets
+    ''' buyerTaxFree to False and does not set IncomeInvoice, unlike FillObjectTransferTax.
     ''' </summary>
     Private Function FillObjectTransferTaxForReturnInvoice(ByVal dtInvoiceMaster As DataTable, ByVal dtInvoiceSlaveInfo As DataTable, ByVal BranchID As Integer)
         Dim _TaxInvoice As TransferInvoiceToTax = New TransferInvoiceToTax
@@ -267,6 +267,7 @@ Public Class clsShared
             _TaxInvoice.paymentType = CInt(dtInvoiceMaster.Rows(0).Item("PayType"))
 
 
+            _TaxInvoice.buyerTaxFree = False
             _TaxInvoice.buyerName = Customer.GetCustomerInformations_ByID(dtInvoiceMaster.Rows(0).Item("CustomerNo"), _stCompanyTaxInfo.compId, _stCompanyTaxInfo.branchId).Tables(0).Rows(0).Item("Cust_Name")
             _TaxInvoice.Notes = "Notes"
             _TaxInvoice.counterInvoice = CInt(dtInvoiceMaster.Rows(0).Item("Master_No"))
