@@ -18,13 +18,13 @@ Public Class Unit
     End Property
 
 
-    Public ReadOnly Property UnitADesc() As Integer
+    Public ReadOnly Property UnitADesc() As String
         Get
             Return _UnitADesc
         End Get
     End Property
 
-    Public ReadOnly Property UnitEDesc() As Integer
+    Public ReadOnly Property UnitEDesc() As String
         Get
             Return _UnitEDesc
         End Get
