@@ -2,7 +2,7 @@ Imports System.Data.SqlClient
 ''' <summary>
 ''' Runs its own SQL against TableReservation for tables and GroupBilliards_Table for groups; a
 ''' table belongs to a group through R_RoomID. Read methods return an empty DataTable on any error
-''' instead of throwing.
+''' instead of throwing, except the in-use checks, which rethrow the error.
 ''' </summary>
 Public Class clsBilliardsTables
 
@@ -157,7 +157,7 @@ ByVal IsAvailable As Boolean, ByVal Isused As Boolean, ByVal RoomID As Integer, 
         Return DT
     End Function
     ''' <summary>
-    ''' An empty result means the table is not marked used, or the query failed.
+    ''' An empty result means the table is not marked used; a failed query throws.
     ''' </summary>
     Shared Function Check_TableIfUsedByID(ByVal TableID As Integer) As DataTable
         Dim Con As New SqlConnection(ConStr)
@@ -173,6 +173,7 @@ ByVal IsAvailable As Boolean, ByVal Isused As Boolean, ByVal RoomID As Integer, 
             da.SelectCommand = cmd
             da.Fill(DT)
         Catch ex As Exception
+            Throw
         End Try
         Return DT
     End Function
@@ -308,6 +309,7 @@ ByVal IsAvailable As Boolean, ByVal Isused As Boolean, ByVal RoomID As Integer, 
             da.SelectCommand = cmd
             da.Fill(DT)
         Catch ex As Exception
+            Throw
         End Try
         Return DT
     End Function
