@@ -465,6 +465,7 @@ Public Class clsShared
             _InternetStatus = False
         End Try
 
+        myPing.Dispose()
         Return _InternetStatus
     End Function
 
@@ -547,10 +548,10 @@ Public Class clsShared
                         If BackupFilePath.Contains(".rar") = True Then
                             My.Computer.Network.UploadFile(BackupFilePath, DecryptText(backupInfoArr(4)) & "databases/" & strCompNote & "/" & strBranchNote & "/" & fileCompName,
                                            DecryptText(backupInfoArr(2)), DecryptText(backupInfoArr(3)), False, 1000000, FileIO.UICancelOption.DoNothing)
-
+                            ReturnValue = True
                         End If
                     Catch ex As Exception
-
+                        Debug.Print(ex.Message)
                     End Try
                 End If
 
@@ -579,6 +580,7 @@ Public Class clsShared
 
             End If
         End If
+        Return ReturnValue
     End Function
 
 
