@@ -7,7 +7,7 @@ Public Class Form1
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Dim cls As New ClsCustomer()
-        Dim dt As DataTable = cls.GetCustomer("YOUR_API_KEY", "-1")
+        Dim dt As DataTable = cls.GetCustomer(txt_api_key.Text.Trim(), "-1")
         ' The grid builds its columns from the returned table.
         DataGridView1.DataSource = dt
     End Sub
