@@ -89,8 +89,8 @@ Public Class AccTransData
         With command
             .Connection = con
             If BetweenDate Then
-                ' Here an invoice is left out only when its number appears anywhere in
-                ' Tbl_TransSale, whatever that row's branch or IsSale flag. There is no comparison
+                ' Here an invoice is left out only when its number appears in Tbl_TransSale as a
+                ' sale posted for the same branch. There is no comparison
                 ' with the highest posted number.
                 .CommandText = " SELECT S.Inv_No, PT.ADesc AS PaymentType,PT.Pymnt_Type_ID AS PayID,Cust.Cust_Name , " & _
                     "Sum( ROUND((S.Qty * S.Sell_Price),3) ) AS TotIWithoutTax ,SUM(ROUND(((S.Qty * S.Sell_Price) *  (1 - S.Service_Per))- (S.Qty * S.Sell_Price),3)) AS Service," & _
@@ -103,8 +103,8 @@ Public Class AccTransData
                     "INNER JOIN Masterinvoice M  ON  M.Invoice_No = S.Inv_No  " & _
                     "INNER JOIN PaymentsTypes PT ON PT.Pymnt_Type_ID = M.payment_type_No " & _
                     "INNER JOIN Customers Cust ON Cust.Cust_ID = M.Customer_No  " & _
-                    "INNER JOIN Products p  ON P.P_Barcode = S.Item_Barcode  " & _
-                    "LEFT JOIN Tbl_TransSale ON Tbl_TransSale.Invno = M.Invoice_No   " & _
+                    "INNER JOIN Products p  ON P.P_Barcode = S.Item_Barcode and S.BranchNo =p.BranchID " & _
+                    "LEFT JOIN Tbl_TransSale ON Tbl_TransSale.Invno = M.Invoice_No AND Tbl_TransSale.BranchID = M.Branch_No AND Tbl_TransSale.IsSale = 'True' " & _
                     "WHERE M.Branch_no = " & 0 & _
                     " AND M.Sell_Date <= @ToDate  " & _
                     "AND ISNULL(Tbl_TransSale.Invno,0) <> M.Invoice_No " & _
@@ -151,7 +151,7 @@ Public Class AccTransData
                         " MIN(M.Sell_Date)  AS FromDate , MAX(M.Sell_Date) AS ToDate,  " & _
                         "SUM(ROUND((S.Qty * S.Sell_Price)*(1 - S.Discount_Per) - ((S.Qty * S.Sell_Price) *  (1 - S.Discount_Per)*(1 + S.Service_Per)*(1 - S.Tax_Per)),3)) AS Tax," & "SUM(ROUND(((S.Qty * S.Sell_Price) *  (1 + S.Service_Per)*(1 + S.Tax_Per)),3) ) AS TotIWithTax, " & "0 AS TaxPer  , M.Branch_No    " & _
                         "FROM SlaveInv S WITH(NOLOCK) " & _
-                        "INNER JOIN Masterinvoice M  ON  M.Invoice_No = S.Inv_No  " & _
+                        "INNER JOIN Masterinvoice M  ON  M.Invoice_No = S.Inv_No and S.BranchNo = M.Branch_No " & _
                         "INNER JOIN PaymentsTypes PT ON PT.Pymnt_Type_ID = M.payment_type_No " & _
                         "INNER JOIN Customers Cust ON Cust.Cust_ID = M.Customer_No  " & _
                         "INNER JOIN Products p  ON P.P_Barcode = S.Item_Barcode  " & _
@@ -177,7 +177,7 @@ Public Class AccTransData
                         "INNER JOIN Customers Cust ON Cust.Cust_ID = M.Customer_No  " & _
                         "INNER JOIN Products p  ON P.P_Barcode = S.Item_Barcode  " & _
                         "WHERE  M.Branch_no = " & i & _
-                        " AND M.Invoice_No > (SELECT ISNULL(MAX(Invno),0) FROM Tbl_TransSale WHERE BranchID = " & i & " )" & _
+                        " AND M.Invoice_No > (SELECT ISNULL(MAX(Invno),0) FROM Tbl_TransSale WHERE BranchID = " & i & " and IsSale ='True' )" & _
                         " GROUP BY S.Inv_No,PT.ADesc ,PT.Pymnt_Type_ID ,Cust.Cust_Name  , M.Branch_No ORDER BY S.Inv_No "
                 End If
             End With
@@ -220,7 +220,7 @@ Public Class AccTransData
                                        "INNER JOIN MasterReturnsProduct M  ON  M.Master_No = S.Slave_No " & _
                                        "LEFT OUTER JOIN PaymentsTypes PT ON PT.Pymnt_Type_ID = M.payType " & _
                                        "INNER JOIN Customers Cust ON Cust.Cust_ID = M.CustomerNo  " & _
-                                       "INNER JOIN Products p  ON P.P_Barcode = S.Item_Barcode  " & _
+                                       "INNER JOIN Products p  ON P.P_Barcode = S.Item_Barcode and M.Branch_no = p.BranchID " & _
                                        "LEFT JOIN Tbl_TransSale ON Tbl_TransSale.Invno = M.Master_No  " & _
                                        "WHERE M.Branch_no = @BranchID" & _
                                        " AND M.Return_Date <= @ToDate  " & _
@@ -355,7 +355,7 @@ Public Class AccTransData
                         "INNER JOIN Customers Cust ON Cust.Cust_ID = M.CustomerNo  " & _
                         "INNER JOIN Products p  ON P.P_Barcode = S.Item_Barcode  " & _
                         "WHERE M.Branch_no = " & i & _
-                        " AND M.Master_No > (SELECT ISNULL(MAX(Invno),0)FROM Tbl_TransSale WHERE BranchID = " & i & " ) " & _
+                        " AND M.Master_No > (SELECT ISNULL(MAX(Invno),0)FROM Tbl_TransSale WHERE IsSale = 'False' and BranchID = " & i & " ) " & _
                       " GROUP BY S.Slave_No,PT.ADesc ,PT.Pymnt_Type_ID ,Cust.Cust_Name ,M.Branch_no  ORDER BY S.Slave_No  "
                 End If
                 .Parameters.AddWithValue("@ToDate", ToDate)
