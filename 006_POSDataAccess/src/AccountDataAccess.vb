@@ -341,6 +341,8 @@ Public Class AccountDataAccess
             Return 1
         Catch ex As Exception
             Return 0
+        Finally
+            If Cn.State = ConnectionState.Open Then Cn.Close()
         End Try
 
     End Function
@@ -394,7 +396,8 @@ Public Class AccountDataAccess
             Result = 1
         Catch ex As Exception
             Result = 0
-            Trans.Rollback()
+            If Trans IsNot Nothing AndAlso Trans.Connection IsNot Nothing Then Trans.Rollback()
+            If Cn.State = ConnectionState.Open Then Cn.Close()
             Return Result
         Finally
 
@@ -402,12 +405,15 @@ Public Class AccountDataAccess
         Try
             ' Call order matters. The credit with TranNumber 2 must run last, because only that
             ' call commits Trans and closes Con. Until it runs, the debit row stays uncommitted.
-            InsertInTranDayCredit(TranNumber + 1, AccountDetailNOTax, Debt, CreditTax, Subject, VoutcherTypeNo, Vo_no, Cn, CompanyID, BranchID)
-            InsertInTranDayCredit(TranNumber + 2, AccountDetailNOInv, Debt, CreditInv, Subject, VoutcherTypeNo, Vo_no, Cn, CompanyID, BranchID)
+            If InsertInTranDayCredit(TranNumber + 1, AccountDetailNOTax, Debt, CreditTax, Subject, VoutcherTypeNo, Vo_no, Cn, CompanyID, BranchID) = 1 Then
+                InsertInTranDayCredit(TranNumber + 2, AccountDetailNOInv, Debt, CreditInv, Subject, VoutcherTypeNo, Vo_no, Cn, CompanyID, BranchID)
+            End If
 
 
         Catch ex As Exception
             Trans.Rollback()
+        Finally
+            If Cn.State = ConnectionState.Open Then Cn.Close()
         End Try
 
         ' Result reflects only the debit insert. The credit calls handle their own failures, and
@@ -417,11 +423,11 @@ Public Class AccountDataAccess
     ''' <summary>
     ''' Writes one credit row with Debt forced to 0. It expects Trans to have been begun on this
     ''' instance by InsertInTranDayDebitInv, and it rolls back or commits that transaction. The row
-    ''' itself goes through a new connection of its own, so it is not enlisted in Trans.
+    ''' itself goes through Con and is enlisted in Trans.
     ''' </summary>
     Public Function InsertInTranDayCredit(ByVal TranNumber As Object, ByVal AccountDetailNO As Object, ByVal Debt As Object, ByVal Credit As Object, ByVal Subject As Object, ByVal VoutcherTypeNo As Object, ByVal Vo_no As Object, ByRef Con As Object, ByVal CompanyID As Object, ByVal BranchID As Object) As Integer
 
-        Dim Cn As New SqlConnection(ConStrAccount)
+        Dim Cn As SqlConnection = CType(Con, SqlConnection)
         Dim Cmd As New SqlClient.SqlCommand
         Cmd.Connection = Cn
 
@@ -444,7 +450,7 @@ Public Class AccountDataAccess
 
         Dim Result As Integer
         Try
-            Cn.Open()
+            Cmd.Transaction = Trans
             Cmd.ExecuteNonQuery()
             Result = 1
         Catch ex As Exception
@@ -455,7 +461,7 @@ Public Class AccountDataAccess
             ' Commit happens only for TranNumber 2, the last row of a posting. Calls with 0 or 1
             ' leave Trans open.
             If Con.State = ConnectionState.Open And TranNumber = 2 Then
-                Trans.Commit()
+                If Result = 1 Then Trans.Commit()
                 Con.Close()
 
             End If
@@ -660,7 +666,7 @@ Public Class AccountDataAccess
             Result = 0
             Return Result
         Finally
-
+            If Cn.State = ConnectionState.Open Then Cn.Close()
         End Try
 
         Return Result
