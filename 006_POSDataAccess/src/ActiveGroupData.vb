@@ -40,7 +40,7 @@ Public Class ActiveGroupData
     End Function
     '
     Public Shared Function UpdateActiveGroup(ByVal ActvGrpID As Integer, ByVal ActvGrpAName As String, ByVal ActvGrpEName As String)
-        ' Any exception is swallowed and 1 is returned either way, so the result does not show
+        ' Any exception reaches the caller; otherwise 1 is returned, so the result does not show
         ' whether a row changed.
         Dim SqlConn As SqlConnection = New SqlConnection(ConStr)
         Dim SqlCmd As SqlCommand = New SqlCommand
@@ -54,13 +54,14 @@ Public Class ActiveGroupData
             SqlConn.Open()
             SqlCmd.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         Finally
             If SqlConn.State = ConnectionState.Open Then SqlConn.Close()
         End Try
         Return 1
     End Function
     ''' <summary>
-    ''' As with the update, any exception is dropped and the result is always 1.
+    ''' As with the update, any exception reaches the caller and the result on success is always 1.
     ''' </summary>
     Public Shared Function DeleteActiveGroup(ByVal ActvGrpID As Integer)
         Dim SqlConn As SqlConnection = New SqlConnection(ConStr)
@@ -73,6 +74,7 @@ Public Class ActiveGroupData
             SqlConn.Open()
             SqlCmd.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         Finally
             If SqlConn.State = ConnectionState.Open Then SqlConn.Close()
         End Try
@@ -82,7 +84,7 @@ Public Class ActiveGroupData
     '
     Public Shared Function SelectAll_ActiveGroupInformations() As DataSet
         ' Fill opens and closes the connection itself, so no Open or Close is needed. Errors here
-        ' reach the caller, unlike in the write methods.
+        ' reach the caller, unlike in AddActiveGroup.
         Dim SqlConn As SqlConnection = New SqlConnection(ConStr)
         Dim SqlCmd As SqlCommand = New SqlCommand
         Dim Ds As DataSet = New DataSet
