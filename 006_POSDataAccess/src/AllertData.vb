@@ -9,8 +9,8 @@ Public Class AllertData
 
 #Region "<< Offer Old >> "
     ''' <summary>
-    ''' Any exception is swallowed, including a DBNull return that cannot be cast to Integer. The
-    ''' function then returns the initial 0.
+    ''' A SqlException is passed on to the caller. Any other exception is swallowed, including a
+    ''' DBNull return that cannot be cast to Integer. The function then returns the initial 0.
     ''' </summary>
     Public Shared Function Allert_Insert(ByVal ID As Integer, ByVal IsActive As Boolean, ByVal ADesc As String, ByVal EDesc As String, ByVal FromDate As Date, ByVal ToDate As Date, ByVal FromTime As Date, ByVal ToTime As Date)
         Dim SqlCon As SqlConnection = New SqlConnection(ConStr)
@@ -38,6 +38,8 @@ Public Class AllertData
             SqlCon.Open()
             SqlCom.ExecuteNonQuery()
             ReturnValue = SqlCom.Parameters("ReturnValue").Value
+        Catch ex As SqlException
+            Throw
         Catch ex As Exception
 
         Finally
@@ -67,6 +69,8 @@ Public Class AllertData
             SqlCon.Open()
             SqlCom.ExecuteNonQuery()
             ReturnValue = SqlCom.Parameters("ReturnValue").Value
+        Catch ex As SqlException
+            Throw
         Catch ex As Exception
         Finally
             If SqlCon.State = ConnectionState.Open Then SqlCon.Close()
@@ -75,7 +79,7 @@ Public Class AllertData
         Return ReturnValue
     End Function
     ''' <summary>
-    ''' Has no Return, so the caller always gets Nothing. Errors are swallowed.
+    ''' Has no Return, so the caller always gets Nothing. Errors are passed on to the caller.
     ''' </summary>
     Public Shared Function Allert_Delete(ByVal Allert_Id As Integer)
         Dim SqlCon As SqlConnection = New SqlConnection(ConStr)
@@ -88,6 +92,7 @@ Public Class AllertData
             SqlCom.ExecuteNonQuery()
 
         Catch ex As Exception
+            Throw
         Finally
             If SqlCon.State = ConnectionState.Open Then SqlCon.Close()
         End Try
@@ -122,6 +127,7 @@ Public Class AllertData
             Dim dt As New DataTable
             Dim da As New SqlDataAdapter
             SqlCom.Connection = SqlCon
+            ' frm_Allert stores its InActive box in IsActive, so alerts in force have 'False'.
             ' Keeps rows with isActive 'False' whose dates cover today and whose times cover now,
             ' with both ends inclusive. A window such as 22:00 to 02:00 never matches, because the
             ' test needs start <= now <= end. S numbers the rows 1, 2, 3 and so on in ID order.
@@ -142,9 +148,9 @@ Public Class AllertData
         Dim dt As New DataTable
         Dim da As New SqlDataAdapter
         SqlCom.Connection = SqlCon
-        ' Here Start_Time and End_Time are taken from StartDate and EndDate using style 8
-        ' (hh:mi:ss), not from the StartTime/EndTime columns.
-        SqlCom.CommandText = "SELECT     ID,DiscriptionsAr, DiscriptionsEn, IsActive,  StartDate, CONVERT(nvarchar(15), StartDate, 8) AS Start_Time,   CONVERT(nvarchar(15), EndDate, 8) AS End_Time, EndDate   FROM Tbl_Allert "
+        ' Here Start_Time and End_Time are taken from the StartTime/EndTime columns using style 8
+        ' (hh:mi:ss).
+        SqlCom.CommandText = "SELECT     ID,DiscriptionsAr, DiscriptionsEn, IsActive,  StartDate, CONVERT(nvarchar(15), StartTime, 8) AS Start_Time,   CONVERT(nvarchar(15), EndTime, 8) AS End_Time, EndDate   FROM Tbl_Allert "
         da.SelectCommand = SqlCom
         da.Fill(dt)
         Return dt
