@@ -62,8 +62,7 @@ Public Class AlternativeItemsData
             cmd.Parameters("@return_value").Direction = ParameterDirection.ReturnValue
             ' End is called straight on the Begin result, so this blocks until the delete
             ' finishes.
-            cmd.EndExecuteNonQuery(cmd.BeginExecuteNonQuery())
-            i = Convert.ToInt32(cmd.Parameters("@return_value").Value)
+            i = cmd.EndExecuteNonQuery(cmd.BeginExecuteNonQuery())
         Catch sqlException As SqlException
             Throw sqlException
         Finally
