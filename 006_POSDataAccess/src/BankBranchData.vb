@@ -10,7 +10,7 @@ Public Class BankBranchData
     '
     Public Shared Function AddBankBranch(ByVal BankBranchID As Integer, ByVal BankNo As Integer, ByVal BankBranchAName As String, ByVal BankBranchEName As String, ByVal BankBranchAdress As String, ByVal BankBranchTel As String, ByVal BankBranchFax As String)
         ' Returns the procedure's RETURN value. Any exception, including a DBNull that cannot be
-        ' cast, is swallowed and the initial 0 is returned.
+        ' cast, is passed on to the caller.
         Dim SqlConn As SqlConnection = New SqlConnection(ConStr)
         Dim SqlCmd As SqlCommand = New SqlCommand
         SqlCmd.Connection = SqlConn
@@ -32,6 +32,7 @@ Public Class BankBranchData
             SqlCmd.ExecuteNonQuery()
             ReturnValue = SqlCmd.Parameters("ReturnValue").Value
         Catch ex As Exception
+            Throw
         Finally
             If SqlConn.State = ConnectionState.Open Then SqlConn.Close()
         End Try
@@ -39,8 +40,8 @@ Public Class BankBranchData
     End Function
     '
     Public Shared Function UpdateBankBranch(ByVal BankBranchID As Integer, ByVal BankNo As Integer, ByVal BankBranchAName As String, ByVal BankBranchEName As String, ByVal BankBranchAdress As String, ByVal BankBranchTel As String, ByVal BankBranchFax As String)
-        ' Has no Return, so the caller gets Nothing whether or not the update ran. Exceptions are
-        ' swallowed.
+        ' Has no Return, so the caller gets Nothing when the update runs. Exceptions are
+        ' passed on to the caller.
         Dim SqlConn As SqlConnection = New SqlConnection(ConStr)
         Dim SqlCmd As SqlCommand = New SqlCommand
         SqlCmd.Connection = SqlConn
@@ -57,13 +58,14 @@ Public Class BankBranchData
             SqlConn.Open()
             SqlCmd.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         Finally
             If SqlConn.State = ConnectionState.Open Then SqlConn.Close()
         End Try
     End Function
 
     Public Shared Function DeleteBankBranch(ByVal BankBranchID As Integer)
-        ' Like the update, it returns Nothing and discards any exception, including errors raised
+        ' Like the update, it returns Nothing and passes on any exception, including errors raised
         ' by the procedure.
         Dim SqlConn As SqlConnection = New SqlConnection(ConStr)
         Dim SqlCmd As SqlCommand = New SqlCommand
@@ -75,6 +77,7 @@ Public Class BankBranchData
             SqlConn.Open()
             SqlCmd.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         Finally
             If SqlConn.State = ConnectionState.Open Then SqlConn.Close()
         End Try
