@@ -2,8 +2,7 @@ Imports System.Data.SqlClient
 Public Class BankData
     ''' <summary>
     ''' The value returned comes from the procedure's RETURN statement, not a selected row or output
-    ''' column. If an exception occurs, it is not passed on, and the function ends without a Return
-    ''' and gives 0.
+    ''' column. If an exception occurs, it is passed on to the caller.
     ''' </summary>
     Public Shared Function AddBank(ByVal BankID As Integer, ByVal BankAName As String, ByVal BankEName As String) As Int32
         Dim _BankID As Int32
@@ -36,6 +35,7 @@ Public Class BankData
             Return _BankID
 
         Catch ex As Exception
+            Throw
 
         Finally
 
@@ -49,8 +49,8 @@ Public Class BankData
     End Function
 
     ''' <summary>
-    ''' Declared without a return type and returns no value. Any exception stops inside this method,
-    ''' so callers cannot tell whether the update ran.
+    ''' Declared without a return type and returns no value. Any exception is passed on to the caller,
+    ''' so callers can tell whether the update failed.
     ''' </summary>
     Public Shared Function UpdateBank(ByVal BankID As Integer, ByVal BankAName As String, ByVal BankEName As String)
 
@@ -72,6 +72,7 @@ Public Class BankData
             cmd.ExecuteNonQuery()
 
         Catch ex As Exception
+            Throw
 
         Finally
 
@@ -84,7 +85,7 @@ Public Class BankData
     End Function
 
     ''' <summary>
-    ''' Same pattern as UpdateBank: no return value, and exceptions do not reach the caller.
+    ''' Same pattern as UpdateBank: no return value, and exceptions reach the caller.
     ''' </summary>
     Public Shared Function DeleteBank(ByVal BankID As Integer)
 
@@ -103,6 +104,7 @@ Public Class BankData
             cmd.ExecuteNonQuery()
 
         Catch ex As Exception
+            Throw
 
         Finally
 
