@@ -52,6 +52,7 @@ Public Class BeginValueData
             con.Open()
             com.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         Finally
             If con.State = ConnectionState.Open Then
                 con.Close()
