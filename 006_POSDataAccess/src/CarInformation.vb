@@ -6,8 +6,7 @@ Imports System.Data.SqlClient
 Public Class CarInformation
 
     ''' <summary>
-    ''' Inserts one CarHearder row. Database errors are swallowed and the caller gets no signal of
-    ''' success or failure.
+    ''' Inserts one CarHearder row. Database errors are passed on to the caller.
     ''' </summary>
     Public Shared Function AddCarHeader(ByVal CarNo As String, ByVal CarType As Integer, ByVal CarYear As Integer, ByVal CarProgressOfEngine As String, ByVal CarColor As String, ByVal Note As String, ByVal Cust As Integer)
         Dim Connection As New SqlConnection(SharedModule.ConStr)
@@ -32,6 +31,7 @@ Public Class CarInformation
 
 
         Catch ex As Exception
+            Throw
 
         Finally
             If Connection.State = ConnectionState.Open Then Connection.Close()
@@ -57,13 +57,14 @@ Public Class CarInformation
         Command.Parameters.AddWithValue("@Total", Total)
 
 
-        ' Failures are swallowed, and Finally closes the connection on every path.
+        ' Failures are passed on to the caller, and Finally closes the connection on every path.
         Try
             Connection.Open()
             Command.ExecuteNonQuery()
 
 
         Catch ex As Exception
+            Throw
 
         Finally
             If Connection.State = ConnectionState.Open Then Connection.Close()
