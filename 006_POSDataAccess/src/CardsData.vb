@@ -81,8 +81,8 @@ Public Class CardsData
     ''' </summary>
     Public Shared Function SaveSetUpScreen(ByVal ProcessingID As Integer, ByVal PaymentID As Integer, ByVal PrimaryURL As String, ByVal AuthCode As String, ByVal SecondorayURL As String, ByVal Factor1 As String, ByVal PortNo As String, ByVal Factor2 As String, ByVal POSID As String, ByVal TimeOut As String, ByVal RoutingId As String, ByVal chk_ProcessDebit As Boolean, ByVal chk_RequireCVV2 As Boolean, ByVal IsActive As Boolean) As Boolean
         Dim ReturnValue As Integer
+        Dim Connection As New SqlConnection(SharedModule.ConStr)
         Try
-            Dim Connection As New SqlConnection(SharedModule.ConStr)
             Dim Command As New SqlCommand
             Command.Connection = Connection
             ' SetUPID is one more than the current table maximum, or 1 on an empty table. For
@@ -106,17 +106,18 @@ Public Class CardsData
             ' The Notes column always receives this fixed label for TSYS rows.
             Command.Parameters.AddWithValue("@Notes", "CreditDebit/TSYS")
             Command.Parameters.AddWithValue("@IsActive", IsActive)
-            ' This is a ReturnValue parameter, so the initial value is ignored. The result is read
-            ' back only after ExecuteNonQuery.
+            ' This is a ReturnValue parameter, so the initial value is ignored. The result is taken
+            ' from the row count that ExecuteNonQuery returns.
             Command.Parameters.AddWithValue("ReturnValue", ReturnValue)
             Command.Parameters("ReturnValue").Direction = ParameterDirection.ReturnValue
             Connection.Open()
-            Command.ExecuteNonQuery()
-            ReturnValue = CInt(Command.Parameters("ReturnValue").Value)
+            ReturnValue = Command.ExecuteNonQuery()
             If Connection.State = ConnectionState.Open Then Connection.Close()
             ' Returns True only when the returned value is nonzero.
             Return (ReturnValue <> 0)
         Catch ex As Exception
+        Finally
+            If Connection.State = ConnectionState.Open Then Connection.Close()
         End Try
     End Function
     ''' <summary>
@@ -148,8 +149,8 @@ Public Class CardsData
     ''' </summary>
     Public Shared Function UpdateSetUpScreen(ByVal ProcessingID As Integer, ByVal PaymentID As Integer, ByVal PrimaryURL As String, ByVal AuthCode As String, ByVal SecondorayURL As String, ByVal Factor1 As String, ByVal PortNo As String, ByVal Factor2 As String, ByVal POSID As String, ByVal TimeOut As String, ByVal RoutingId As String, ByVal chk_ProcessDebit As Boolean, ByVal chk_RequireCVV2 As Boolean, ByVal IsActive As Boolean) As Boolean
         Dim ReturnValue As Integer
+        Dim Connection As New SqlConnection(SharedModule.ConStr)
         Try
-            Dim Connection As New SqlConnection(SharedModule.ConStr)
             Dim Command As New SqlCommand
             Command.Connection = Connection
             ' Process_ID and PaymentID are set to the same values used in the WHERE clause, so the
@@ -173,13 +174,14 @@ Public Class CardsData
             Command.Parameters.AddWithValue("ReturnValue", ReturnValue)
             Command.Parameters("ReturnValue").Direction = ParameterDirection.ReturnValue
             Connection.Open()
-            Command.ExecuteNonQuery()
-            ReturnValue = CInt(Command.Parameters("ReturnValue").Value)
+            ReturnValue = Command.ExecuteNonQuery()
             If Connection.State = ConnectionState.Open Then Connection.Close()
             Return (ReturnValue <> 0)
 
 
         Catch ex As Exception
+        Finally
+            If Connection.State = ConnectionState.Open Then Connection.Close()
         End Try
     End Function
 #End Region
@@ -214,8 +216,8 @@ Public Class CardsData
     Public Shared Function SaveSetUpScreen_First_Data_Nash_North(ByVal Process_ID As Integer, ByVal PaymentID As Integer, ByVal PrimaryURL As String, ByVal SecondorayURL As String, ByVal Merchant_No As String,
                                                ByVal Terminal_No As String, ByVal chk_ProcessDebit As Boolean, ByVal chk_RequireCVV2 As Boolean, ByVal AVS_Id As Integer, ByVal SupportToken As Boolean, ByVal Notes As String, ByVal IsActive As Boolean) As Boolean
         Dim ReturnValue As Integer
+        Dim Connection As New SqlConnection(SharedModule.ConStr)
         Try
-            Dim Connection As New SqlConnection(SharedModule.ConStr)
 
             Dim Command As New SqlCommand
             Command.Connection = Connection
@@ -236,11 +238,12 @@ Public Class CardsData
             Command.Parameters.AddWithValue("ReturnValue", ReturnValue)
             Command.Parameters("ReturnValue").Direction = ParameterDirection.ReturnValue
             Connection.Open()
-            Command.ExecuteNonQuery()
-            ReturnValue = CInt(Command.Parameters("ReturnValue").Value)
+            ReturnValue = Command.ExecuteNonQuery()
             If Connection.State = ConnectionState.Open Then Connection.Close()
             Return (ReturnValue <> 0)
         Catch ex As Exception
+        Finally
+            If Connection.State = ConnectionState.Open Then Connection.Close()
         End Try
     End Function
     ''' <summary>
@@ -250,8 +253,8 @@ Public Class CardsData
     Public Shared Function UpdateSetUpScreen_CreditDebit_First_Data_Nash_North(ByVal Process_ID As Integer, ByVal PaymentID As Integer, ByVal PrimaryURL As String, ByVal SecondorayURL As String, ByVal Merchant_No As String,
                                           ByVal Terminal_No As String, ByVal chk_ProcessDebit As Boolean, ByVal chk_RequireCVV2 As Boolean, ByVal AVS_Id As Integer, ByVal SupportToken As Boolean, ByVal Notes As String, ByVal IsActive As Boolean) As Boolean
         Dim ReturnValue As Integer
+        Dim Connection As New SqlConnection(SharedModule.ConStr)
         Try
-            Dim Connection As New SqlConnection(SharedModule.ConStr)
             Dim Command As New SqlCommand
 
             Command.Connection = Connection
@@ -272,11 +275,12 @@ Public Class CardsData
             Command.Parameters.AddWithValue("ReturnValue", ReturnValue)
             Command.Parameters("ReturnValue").Direction = ParameterDirection.ReturnValue
             Connection.Open()
-            Command.ExecuteNonQuery()
-            ReturnValue = CInt(Command.Parameters("ReturnValue").Value)
+            ReturnValue = Command.ExecuteNonQuery()
             If Connection.State = ConnectionState.Open Then Connection.Close()
             Return (ReturnValue <> 0)
         Catch ex As Exception
+        Finally
+            If Connection.State = ConnectionState.Open Then Connection.Close()
         End Try
     End Function
 
@@ -311,8 +315,8 @@ Public Class CardsData
     ''' </summary>
     Public Shared Function SaveSetUpScreen_SaveSetUpScreen_CreditDebit_BluePay(ByVal Process_ID As Integer, ByVal PaymentID As Integer, ByVal AccountId As String, ByVal RoutingNm As String, ByVal Mode As String, ByVal SecretKey As String, ByVal IsActive As Boolean, ByVal CommisionValue As Decimal) As Boolean
         Dim ReturnValue As Integer
+        Dim Connection As New SqlConnection(SharedModule.ConStr)
         Try
-            Dim Connection As New SqlConnection(SharedModule.ConStr)
             Dim Command As New SqlCommand
             Command.Connection = Connection
             ' Parameters are matched by name, so adding @Mode before @RoutingNm does not affect
@@ -329,12 +333,13 @@ Public Class CardsData
             Command.Parameters.AddWithValue("ReturnValue", ReturnValue)
             Command.Parameters("ReturnValue").Direction = ParameterDirection.ReturnValue
             Connection.Open()
-            Command.ExecuteNonQuery()
-            ReturnValue = CInt(Command.Parameters("ReturnValue").Value)
+            ReturnValue = Command.ExecuteNonQuery()
             If Connection.State = ConnectionState.Open Then Connection.Close()
             Return (ReturnValue <> 0)
 
         Catch ex As Exception
+        Finally
+            If Connection.State = ConnectionState.Open Then Connection.Close()
         End Try
     End Function
     ''' <summary>
@@ -344,8 +349,8 @@ Public Class CardsData
     Public Shared Function UpdateSetUpScreen_CreditDebit_BluePay(ByVal Process_ID, ByVal PaymentID, ByVal AccountId, ByVal RoutingNm, ByVal Mode, ByVal SecretKey, ByVal IsActive, ByVal CommisionValue) As Boolean
 
         Dim Flage As Boolean = False
+        Dim Connection As New SqlConnection(SharedModule.ConStr)
         Try
-            Dim Connection As New SqlConnection(SharedModule.ConStr)
             Dim Command As New SqlCommand
             Command.Connection = Connection
             Command.CommandText = " update  SetUpScreenDetails  set AccountId=@AccountId, RoutingNm=@RoutingNm, Mode=@Mode, SecretKey=@SecretKey,IsActive=@IsActive,CommisionValue=@CommisionValue where Process_ID=@Process_ID and PaymentID=@PaymentID "
@@ -365,6 +370,8 @@ Public Class CardsData
             Flage = True
         Catch ex As Exception
             Flage = False
+        Finally
+            If Connection.State = ConnectionState.Open Then Connection.Close()
         End Try
         Return Flage
     End Function
@@ -379,8 +386,8 @@ Public Class CardsData
     ''' </summary>
     Public Shared Function SaveSetUpScreen_SaveSetUpScreen_CreditDebit_Authorize(ByVal TransactionKey As Integer, ByVal ApiLoginID As String, ByVal DeducationCommission As String, ByVal IsActive As Integer) As Boolean
         Dim ReturnValue As Integer
+        Dim Connection As New SqlConnection(SharedModule.ConStr)
         Try
-            Dim Connection As New SqlConnection(SharedModule.ConStr)
             Dim Command As New SqlCommand
             Command.Connection = Connection
             Command.CommandText = "insert into Credit_Authorize (TransactionKey,ApiLoginID, DeducationCommission,IsActive)values  (@TransactionKey, @ApiLoginID, @DeducationCommission,@IsActive)"
@@ -393,12 +400,13 @@ Public Class CardsData
             Command.Parameters.AddWithValue("ReturnValue", ReturnValue)
             Command.Parameters("ReturnValue").Direction = ParameterDirection.ReturnValue
             Connection.Open()
-            Command.ExecuteNonQuery()
-            ReturnValue = CInt(Command.Parameters("ReturnValue").Value)
+            ReturnValue = Command.ExecuteNonQuery()
             If Connection.State = ConnectionState.Open Then Connection.Close()
             Return (ReturnValue <> 0)
 
         Catch ex As Exception
+        Finally
+            If Connection.State = ConnectionState.Open Then Connection.Close()
         End Try
     End Function
 
