@@ -111,18 +111,18 @@ Public Class ChangeQuantityDataAcces
 
 
 				If CheckStoreNo(StoreNo) = True Then
-					' With QtyLessThanZero = 0 the first statement always subtracts, so stock can
+					' With QtyLessThanZero = 0 the subtracting statement always subtracts, so stock can
 					' go negative. With QtyLessThanZero = 1 it subtracts only if the result stays
-					' at or above zero. The second statement runs after the first and sets stock
-					' to 0 for flag-1 products whose stock is then below the sold quantity.
-					strSql = "UPDATE     Products " & _
-								"SET P_Current_Qnty = P_Current_Qnty - @P_Current_Qnty " & _
-								"WHERE (P_ID = @P_ID) AND (P_Current_Qnty - @P_Current_Qnty >= 0 Or QtyLessThanZero = 0) " & _
-								"  And Products.CompID =@CompID  and Products.BranchID =@BranchID " & _
-								" UPDATE Products " & _
+					' at or above zero. The statement before it sets stock
+					' to 0 for flag-1 products whose stock is below the sold quantity.
+					strSql = "UPDATE Products " & _
 								"SET P_Current_Qnty = 0 " & _
 								"WHERE  (P_ID = @P_ID) AND (P_Current_Qnty < @P_Current_Qnty AND QtyLessThanZero = 1) " & _
-								"And Products.CompID =@CompID  and Products.BranchID =@BranchID "
+								"And Products.CompID =@CompID  and Products.BranchID =@BranchID " & _
+								" UPDATE     Products " & _
+								"SET P_Current_Qnty = P_Current_Qnty - @P_Current_Qnty " & _
+								"WHERE (P_ID = @P_ID) AND (P_Current_Qnty - @P_Current_Qnty >= 0 Or QtyLessThanZero = 0) " & _
+								"  And Products.CompID =@CompID  and Products.BranchID =@BranchID "
 					oSqlCommand.CommandText = strSql
 					oSqlCommand.Parameters.AddWithValue("@P_ID", dtAllProduct.Rows(i).Item("P_ID"))
 					oSqlCommand.Parameters.AddWithValue("@CompID", CompID)
@@ -130,7 +130,7 @@ Public Class ChangeQuantityDataAcces
 					oSqlCommand.Parameters.AddWithValue("@P_Current_Qnty", dtAllProduct.Rows(i).Item("Quantity"))
 				Else
 					oSqlCommand.CommandText = "IF (SELECT COUNT(*) FROM MultiStoreQuantity WHERE " & _
-						"StoreNo = @StoreNo AND ProductNo = @ProductNo)> 0 " & _
+						"StoreNo = @StoreNo AND ProductNo = @ProductNo And CompID =@CompID  and BranchID =@BranchID)> 0 " & _
 						"BEGIN " & _
 							"UPDATE    MultiStoreQuantity " & _
 							"SET    P_Current_Qnty = P_Current_Qnty - @NewQty " & _
@@ -220,14 +220,16 @@ Public Class ChangeQuantityDataAcces
 		Try
 			oSqlDataAdapter.SelectCommand = oSqlCommand
 			oSqlDataAdapter.Fill(dt)
-			' An unknown store id leaves dt empty, so Rows(0) throws. A failed query also throws.
-			' In both cases the catch lets the function return False, and callers then use
+			' An unknown store id leaves dt empty, so Rows(0) throws. A failed query is passed on.
+			' For the unknown id the catch lets the function return False, and callers then use
 			' MultiStoreQuantity instead of Products.
 			If dt.Rows(0).Item("SalesStore") Then
 				Return True
 			Else
 				Return False
 			End If
+		Catch ex As SqlException
+			Throw
 		Catch ex As Exception
 		Finally
 			oSqlCommand.Dispose()
@@ -336,6 +338,7 @@ Public Class ChangeQuantityDataAcces
 			CanContinue = False
 			oSqlConnection.Close()
 		Finally
+			oSqlConnection.Close()
 		End Try
 		Return CanContinue
 	End Function
@@ -363,6 +366,7 @@ Public Class ChangeQuantityDataAcces
 			CanContinue = False
 			oSqlConnection.Close()
 		Finally
+			oSqlConnection.Close()
 		End Try
 		Return CanContinue
 	End Function
@@ -375,7 +379,7 @@ Public Class ChangeQuantityDataAcces
 			Dim strSql As String = String.Empty
 
 			strSql = "DELETE FROM SlaveTable  " & _
-					  "WHERE (Table_No = @Table_No) AND (Item_Barcode = @Item_Barcode)AND (IndexRow = @IndexRow)"
+					  "WHERE (Table_No = @Table_No) AND (Item_Barcode = @Item_Barcode)"
 
 			oSqlCommand.CommandText = strSql
 			oSqlCommand.Parameters.AddWithValue("@Item_Barcode", P_Barcode)
@@ -387,6 +391,7 @@ Public Class ChangeQuantityDataAcces
 			CanContinue = False
 			oSqlConnection.Close()
 		Finally
+			oSqlConnection.Close()
 		End Try
 		Return CanContinue
 	End Function
@@ -412,6 +417,7 @@ Public Class ChangeQuantityDataAcces
 			CanContinue = False
 			oSqlConnection.Close()
 		Finally
+			oSqlConnection.Close()
 		End Try
 		Return CanContinue
 	End Function
