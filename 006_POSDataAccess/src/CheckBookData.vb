@@ -8,7 +8,7 @@ Imports System.Data.SqlClient
 Public Class CheckBookData
     ''' <summary>
     ''' Returns the stored procedure's RETURN value. If opening or executing throws, the exception
-    ''' is caught and the function ends without reaching Return, so it gives Nothing.
+    ''' is passed on to the caller after the connection is closed.
     ''' </summary>
     Public Shared Function AddCheck_Master(ByVal CheckMasterID As Integer, ByVal BankNo As Integer, ByVal BankBranchNo As Integer,
                                            ByVal AccountNo As String, ByVal ReceiptDate As Date, ByVal FirstCheckNo As String, ByVal LastCheckNo As String)
@@ -43,6 +43,7 @@ Public Class CheckBookData
             Return Retval
 
         Catch ex As Exception
+            Throw
 
         Finally
             If Conn.State = ConnectionState.Open Then Conn.Close()
@@ -76,6 +77,7 @@ Public Class CheckBookData
             Command.ExecuteNonQuery()
 
         Catch ex As Exception
+            Throw
 
         Finally
             If Conn.State = ConnectionState.Open Then Conn.Close()
@@ -96,6 +98,7 @@ Public Class CheckBookData
             Command.ExecuteNonQuery()
 
         Catch ex As Exception
+            Throw
 
         Finally
             If Conn.State = ConnectionState.Open Then Conn.Close()
@@ -146,7 +149,7 @@ Public Class CheckBookData
 
     ''' <summary>
     ''' The last serial comes from the output parameter, not from the result of ExecuteScalar, which
-    ''' is discarded. The function returns Nothing on any error.
+    ''' is discarded. The function returns 0 when the output is null and passes other errors on.
     ''' </summary>
     Public Shared Function SelectLastSrl_Check_Master() As Integer
         Dim Conn As New SqlConnection(ConStr)
@@ -162,9 +165,11 @@ Public Class CheckBookData
         Try
             Conn.Open()
             SCommand.ExecuteScalar()
+            If IsDBNull(SCommand.Parameters("@CheckMasterID").Value) Then Return 0
             Receipt_Voucher_Srl = SCommand.Parameters("@CheckMasterID").Value
             Return Receipt_Voucher_Srl
         Catch ex As Exception
+            Throw
         Finally
             If Conn.State = ConnectionState.Open Then Conn.Close()
         End Try
