@@ -2,8 +2,8 @@ Imports System.Data.SqlClient
 
 Public Class CheckBookDetailsData
     ''' <summary>
-    ''' Return sits after Finally here, unlike the other add methods. A failed call therefore still
-    ''' returns 0, the default value of Retval.
+    ''' Return sits after Finally here, unlike the other add methods. A failed call passes its
+    ''' exception on to the caller.
     ''' </summary>
     Public Shared Function AddCheck_Details(ByVal CheckDetailsID As Integer, ByVal CheckMasterNo As Integer, ByVal CheckNo As String,
                                             ByVal ChekStatus As Integer, ByVal Notes As String)
@@ -31,7 +31,7 @@ Public Class CheckBookDetailsData
             Retval = Command.Parameters("ReturnValue").Value
 
         Catch ex As Exception
-
+            Throw
         Finally
             If Conn.State = ConnectionState.Open Then Conn.Close()
         End Try
@@ -62,13 +62,13 @@ Public Class CheckBookDetailsData
         Try
             Conn.Open()
             Command.ExecuteNonQuery()
-            ' Returns the procedure's RETURN value. Any exception leaves the function returning
-            ' Nothing.
+            ' Returns the procedure's RETURN value. Any exception is passed on to the
+            ' caller.
             Retval = Command.Parameters("ReturnValue").Value
             Return Retval
 
         Catch ex As Exception
-
+            Throw
         Finally
             If Conn.State = ConnectionState.Open Then Conn.Close()
         End Try
