@@ -98,14 +98,14 @@ Public Class CheckConniction
             ' WITH ROLLBACK IMMEDIATE disconnects the other sessions and rolls back their open
             ' transactions. MULTI_USER then lets everyone back in.
             Command.CommandText = " use master   " & _
-                       "ALTER DATABASE hg " & _
+                       "ALTER DATABASE [" & DBName.Replace("]", "]]") & "] " & _
                        " SET SINGLE_USER WITH ROLLBACK IMMEDIATE " & _
-                       " ALTER DATABASE  hg SET MULTI_USER "
+                       " ALTER DATABASE  [" & DBName.Replace("]", "]]") & "] SET MULTI_USER "
             Conn.Open()
             Command.ExecuteNonQuery()
 
         Catch ex As Exception
-
+            Throw
         Finally
             If Conn.State = ConnectionState.Open Then Conn.Close()
         End Try
