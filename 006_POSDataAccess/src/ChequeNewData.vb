@@ -34,7 +34,6 @@ Public Class ChequeNewData
 
         ' The connection is opened before the Try, so a connection failure is thrown to the
         ' caller, while a query failure returns an empty table.
-        PS_Conn.Open()
         PS_Command.Connection = PS_Conn
         PS_Command.CommandType = CommandType.Text
 
@@ -46,10 +45,13 @@ Public Class ChequeNewData
         ' on the first to 23:59:59 on the last.
         PS_Command.Parameters.AddWithValue("@StartDate", Convert.ToDateTime(StartDate & " " & "00:00:00.000"))
         PS_Command.Parameters.AddWithValue("@EndDate", Convert.ToDateTime(EndDate & " " & "23:59:59"))
+        PS_Conn.Open()
         Try
             PS_DataAdapter.SelectCommand = PS_Command
             PS_DataAdapter.Fill(PS_DataTable)
         Catch ex As Exception
+        Finally
+            PS_Conn.Close()
         End Try
         Return PS_DataTable
     End Function
