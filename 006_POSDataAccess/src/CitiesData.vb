@@ -29,8 +29,8 @@ Public Class CitiesData
         DBCom.Parameters.AddWithValue("ReturnValue", ReturnValue)
         DBCom.Parameters("ReturnValue").Direction = ParameterDirection.ReturnValue
 
-        ' On any exception the Catch returns nothing, so the function yields the Integer default
-        ' 0, whereas AddContractGroup yields 1.
+        ' On any exception the Catch passes it on to the caller, and the Finally still closes
+        ' the connection.
         Try
             DBCon.Open()
 
@@ -39,6 +39,7 @@ Public Class CitiesData
             Return ReturnValue
 
         Catch ex As Exception
+            Throw
 
         Finally
             If DBCon.State = ConnectionState.Open Then
@@ -48,8 +49,8 @@ Public Class CitiesData
     End Function
 
     ''' <summary>
-    ''' No return type is declared, so the caller receives Nothing. A failed open or execute ends
-    ''' the call quietly, and the Finally still closes the connection.
+    ''' No return type is declared, so the caller receives Nothing. A failed open or execute is
+    ''' passed on to the caller, and the Finally still closes the connection.
     ''' </summary>
     Public Shared Function UpdateCities(ByVal CitiesID As Integer,
                                    ByVal CitiesAName As String, ByVal CitiesEName As String, ByVal CompID As Integer, ByVal BranchID As Integer)
@@ -71,6 +72,7 @@ Public Class CitiesData
             DBCon.Open()
             DBCom.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         Finally
             If DBCon.State = ConnectionState.Open Then
                 DBCon.Close()
@@ -97,6 +99,7 @@ Public Class CitiesData
             DBCon.Open()
             DBCom.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         Finally
             If DBCon.State = ConnectionState.Open Then
                 DBCon.Close()
@@ -164,13 +167,15 @@ Public Class CitiesData
 
         Try
             DBCon.Open()
-            ' The scalar result is ignored. A NULL output makes CInt throw, and the function then
-            ' returns 0, as on any other error.
+            ' The scalar result is ignored. A NULL output returns 0; any other error is passed
+            ' on to the caller.
             DBCom.ExecuteScalar()
+            If Convert.IsDBNull(DBCom.Parameters("@CitiesID").Value) Then Return 0
             SerCity = CInt(DBCom.Parameters("@CitiesID").Value)
             lastSrl = SerCity
             Return SerCity
         Catch ex As Exception
+            Throw
 
         Finally
             If DBCon.State = ConnectionState.Open Then DBCon.Close()
