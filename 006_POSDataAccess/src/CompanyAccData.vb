@@ -33,10 +33,11 @@ Public Class CompanyAccData
             Conn.Open()
             Command.ExecuteNonQuery()
             Retval = Command.Parameters("ReturnValue").Value
-            ' If the insert throws, the exception is caught and the function returns Nothing.
+            ' If the insert throws, the exception is passed on to the caller.
             Return Retval
 
         Catch ex As Exception
+            Throw
 
         Finally
             If Conn.State = ConnectionState.Open Then Conn.Close()
@@ -69,6 +70,7 @@ Public Class CompanyAccData
             Command.ExecuteNonQuery()
 
         Catch ex As Exception
+            Throw
 
         Finally
             If Conn.State = ConnectionState.Open Then Conn.Close()
@@ -92,6 +94,7 @@ Public Class CompanyAccData
             Command.ExecuteNonQuery()
 
         Catch ex As Exception
+            Throw
 
         Finally
             If Conn.State = ConnectionState.Open Then Conn.Close()
@@ -143,7 +146,7 @@ Public Class CompanyAccData
     End Function
     ''' <summary>
     ''' Returns the highest CompanyID within one company and branch; for example, IDs 1, 2 and 5
-    ''' give 5. MAX over no rows yields NULL, which becomes 0, and any error also leaves 0.
+    ''' give 5. MAX over no rows yields NULL, which becomes 0, and any error is passed on to the caller.
     ''' </summary>
     Public Shared Function GetMaxCompanyID(ByVal CompID As Integer, ByVal BranchID As Integer) As Integer
         Dim MaxID As Integer
@@ -167,6 +170,7 @@ Public Class CompanyAccData
             End If
 
         Catch ex As Exception
+            Throw
 
         Finally
             ' Close on a connection that never opened does not throw, so this line is reached
