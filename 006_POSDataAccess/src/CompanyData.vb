@@ -9,8 +9,8 @@ Imports POSBuissnes
 ''' </summary>
 Public Class CompanyData
     ''' <summary>
-    ''' Inserts one profile row using the caller's CompID. On any exception the error is swallowed
-    ''' and the caller gets Nothing instead of a number.
+    ''' Inserts one profile row using the caller's CompID. Any exception is passed on to the
+    ''' caller.
     ''' </summary>
     Public Shared Function AddCompany(ByVal CompID As Integer, ByVal CompAName As String, ByVal CompEName As String, ByVal CompShortName As String,
      ByVal CompAddress As String, ByVal CompPhone As String, ByVal CompFax As String, ByVal CompWebSite As String,
@@ -71,6 +71,7 @@ Public Class CompanyData
             id = cmd.Parameters("ReturnValue").Value
             Return id
         Catch ex As Exception
+            Throw
         Finally
             ' If Open itself threw, the state is still Closed, so Close is only called on a
             ' connection that actually opened.
@@ -132,6 +133,7 @@ Public Class CompanyData
             con.Open()
             cmd.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         Finally
             If con.State = ConnectionState.Open Then
                 con.Close()
@@ -153,6 +155,7 @@ Public Class CompanyData
             con.Open()
             cmd.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         Finally
             If con.State = ConnectionState.Open Then
                 con.Close()
