@@ -17,10 +17,11 @@ Public Class CurrencyDataSetting
             con.Open()
             com.ExecuteScalar()
             ' The output value is only available after execution. A DBNull here fails the Integer
-            ' conversion, is caught, and the result is 0.
+            ' conversion, and the error reaches the caller.
             CurID = com.Parameters("@CurID").Value
             Return (CurID)
         Catch ex As Exception
+            Throw
         Finally
             ' Open may have thrown, so the connection is closed only if it actually opened.
             If con.State = ConnectionState.Open Then
@@ -29,8 +30,8 @@ Public Class CurrencyDataSetting
         End Try
     End Function
     ''' <summary>
-    ''' Inserts one row using the caller's CurrencyID. Errors are swallowed, so the caller cannot
-    ''' tell whether the insert happened. In this signature Arabic310CurrencyPartName comes before
+    ''' Inserts one row using the caller's CurrencyID. Errors propagate to the caller.
+    ''' In this signature Arabic310CurrencyPartName comes before
     ''' Arabic2CurrencyPartName, unlike the column order, so positional callers must follow the
     ''' signature. Parameters bind by name, so the SQL order does not matter.
     ''' </summary>
@@ -61,6 +62,7 @@ Public Class CurrencyDataSetting
             con.Open()
             com.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         Finally
             If con.State = ConnectionState.Open Then
                 con.Close()
@@ -99,6 +101,7 @@ Public Class CurrencyDataSetting
             con.Open()
             com.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         Finally
             If con.State = ConnectionState.Open Then
                 con.Close()
@@ -125,8 +128,8 @@ Public Class CurrencyDataSetting
         Return ds
     End Function
     ''' <summary>
-    ''' Deleting an ID that does not exist affects no rows and raises nothing. Other errors are
-    ''' swallowed.
+    ''' Deleting an ID that does not exist affects no rows and raises nothing. Other errors
+    ''' propagate to the caller.
     ''' </summary>
     Public Shared Sub DeleteCurrency(ByVal CurrencyID As Integer)
         Dim con As New SqlClient.SqlConnection(ConStr)
@@ -138,6 +141,7 @@ Public Class CurrencyDataSetting
             con.Open()
             com.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         Finally
             If con.State = ConnectionState.Open Then
                 con.Close()
