@@ -42,9 +42,9 @@ Public Class CustomerCarsDataAccess
                           & " INNER JOIN Products P on P.P_Barcode = S.Item_Barcode " _
                           & " INNER JOIN SubCategories Sub ON Sub.Sub_Cat_ID =S.sub_Cat_ID " _
                           & " where m.Cust_CarNumber = @Cust_CarNumber " _
-                          & " Select max(id) 'ID' , max(catName )'catName',max(Productname)'Productname' ,  max(validPeriod) 'validPeriod',max( CarOdometer )'CarOdometer', max(Date1)'Date1',max(Time1) 'Time1',max(validPeriod )-@Distance 'Remaining' , max(Qty) 'Qty' " _
-                          & " from #TT " _
-                          & " group by catname " _
+                          & " Select ID 'ID' , CatName 'catName', ProductName 'Productname' , validPeriod 'validPeriod', CarOdometer 'CarOdometer', Date1 'Date1', Time1 'Time1', validPeriod-@Distance 'Remaining' , Qty 'Qty' " _
+                          & " from (select *, row_number() over (partition by CatName order by Date1 desc, Time1 desc, ID desc) as rn from #TT) x " _
+                          & " where x.rn = 1 " _
                           & " drop table #TT "
 
 
