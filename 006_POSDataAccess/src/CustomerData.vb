@@ -21,9 +21,9 @@ and CompID=@CompID "
                 GetMaxCustID = CInt(CMD.ExecuteScalar)
             End If
         Catch
-
+            Throw
         Finally
-
+            MyConnection.Close()
         End Try
         CMD.Dispose()
     End Function
@@ -105,7 +105,7 @@ and CompID=@CompID "
         Catch ex As Exception
             ReturnValue = 1
         Finally
-
+            MyConnection.Close()
         End Try
         Return ReturnValue
     End Function
@@ -179,6 +179,7 @@ and CompID=@CompID "
         Catch ex As Exception
             ReturnValue = -1
         Finally
+            MyConnection.Close()
         End Try
         Return ReturnValue
 
@@ -274,7 +275,7 @@ where ID=@ID And No=@No  And P_Date=@P_Date"
         Command.Parameters.AddWithValue("@P_value", P_value)
         Command.Parameters.AddWithValue("@No", No)
         Command.Parameters.AddWithValue("@P_Date", P_Date)
-        Command.Parameters.AddWithValue("@P_statuse", 1)
+        Command.Parameters.AddWithValue("@P_statuse", P_statuse)
         Command.Parameters.AddWithValue("@CompID", CompID)
         Command.Parameters.AddWithValue("@BranchID", BranchID)
 
@@ -345,7 +346,7 @@ where ID=@ID And No=@No  And P_Date=@P_Date"
             Command.ExecuteNonQuery()
 
         Catch ex As Exception
-
+            Throw
         End Try
     End Function
 
@@ -1237,6 +1238,7 @@ WHERE     (Cust_ID = @Cust_ID)  and  CompID=@CompID "
             MyDataAdapter.SelectCommand = MyCommand
             MyDataAdapter.Fill(MyDataTable)
         Finally
+            MyConnection.Close()
         End Try
         Return MyDataTable
 
@@ -1667,24 +1669,6 @@ and Country.CompID=Customers.CompID
         End Try
     End Function
 
-    Private Shared Function GetTransctionNumber() As Integer
-        Dim Conn As New SqlConnection(SharedModule.ConStr)
-        Dim Cmd As New SqlCommand
-        Dim TransctionId As Integer = 0
-        Try
-            Cmd.Connection = Conn
-            Cmd.CommandType = System.Data.CommandType.Text
-            Cmd.CommandText = "SELECT ISNULL(MAX(Trans_Id),0) + 1 FROM TransctionPointsCustomer"
-            Conn.Open()
-            TransctionId = Cmd.ExecuteScalar
-        Catch ex As Exception
-            Debug.Print(ex.Message)
-        Finally
-            Conn.Close()
-        End Try
-        Return TransctionId
-    End Function
-
     Public Shared Function RigesterTranscionsPointsForCustomer(ByVal PointsCard, ByVal CountPoints, ByVal TransctionType,
                                                                ByVal InvId,
                                                                ByVal UserId, ByVal CompId, ByVal BranchId, ByVal PointId) As Boolean
@@ -1695,14 +1679,10 @@ and Country.CompID=Customers.CompID
 
         Dim FlagSave As Boolean = False
 
-        Dim TransctionId As Integer = 0
-
         Try
             Cmd.Connection = Conn
             Cmd.CommandType = CommandType.Text
-            TransctionId = GetTransctionNumber()
-            Cmd.CommandText = "INSERT INTO TransctionPointsCustomer(Trans_Id, PointCardNo,PointsValue,TypeTranstions,TranstionsDate,Invoice_No,Users_Id,Comp_ID,Branch_No,Point_Id) VALUES (@Trans_Id,@PointCardNo,@CountPoints,@TypeTranstions,@TranstionsDate,@Invoice_No,@Users_Id,@Comp_ID,@Branch_No,@Point_Id)"
-            Cmd.Parameters.AddWithValue("@Trans_Id", TransctionId)
+            Cmd.CommandText = "INSERT INTO TransctionPointsCustomer(Trans_Id, PointCardNo,PointsValue,TypeTranstions,TranstionsDate,Invoice_No,Users_Id,Comp_ID,Branch_No,Point_Id) SELECT ISNULL(MAX(Trans_Id),0) + 1,@PointCardNo,@CountPoints,@TypeTranstions,@TranstionsDate,@Invoice_No,@Users_Id,@Comp_ID,@Branch_No,@Point_Id FROM TransctionPointsCustomer WITH (UPDLOCK, HOLDLOCK)"
             Cmd.Parameters.AddWithValue("@PointCardNo", PointsCard)
             Cmd.Parameters.AddWithValue("@CountPoints", CountPoints)
             Cmd.Parameters.AddWithValue("@TypeTranstions", TransctionType)
