@@ -45,8 +45,8 @@ Public Class CustomerGroupData
         End Try
     End Function
     ''' <summary>
-    ''' There is no declared return type, so this returns Nothing. Exceptions are caught and
-    ''' dropped, and nothing is returned either way.
+    ''' There is no declared return type, so this returns Nothing. Exceptions are passed on to
+    ''' the caller.
     ''' </summary>
     Public Shared Function UpdateCustomerGroup(ByVal cgID As Integer, ByVal cgName As String,
                                             ByVal cgStatus As Integer, ByVal cgDiascount As Double, ByVal CustGrpNameEng As String, ByVal IsSyriaCust As Boolean, ByVal BranchID As Integer, ByVal CompID As Integer)
@@ -70,6 +70,7 @@ Public Class CustomerGroupData
             cmd.ExecuteNonQuery()
 
         Catch ex As Exception
+            Throw
         Finally
             If cn.State = ConnectionState.Open Then cn.Close()
         End Try
@@ -77,7 +78,7 @@ Public Class CustomerGroupData
 
     ''' <summary>
     ''' Argument order here is company before branch, unlike UpdateCustomerGroup, which takes branch
-    ''' first. Positional callers must match it. Exceptions are caught and discarded.
+    ''' first. Positional callers must match it. Exceptions reach the caller.
     ''' </summary>
     Public Shared Function DeleteCustomerGroup(ByVal cgID As Integer, ByVal CompID As Integer, ByVal BranchID As Integer)
         Dim cn As New SqlClient.SqlConnection(ConStr())
@@ -92,6 +93,7 @@ Public Class CustomerGroupData
             cn.Open()
             cmd.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         Finally
             If cn.State = ConnectionState.Open Then cn.Close()
         End Try
@@ -99,7 +101,7 @@ Public Class CustomerGroupData
 
     ''' <summary>
     ''' Fill opens and closes the connection itself when it starts closed, so there is no explicit
-    ''' Open. Unlike the add and update calls, exceptions here reach the caller.
+    ''' Open. Unlike the add call, exceptions here reach the caller.
     ''' </summary>
     Public Shared Function SelectAll_CustomerGroupInformations(ByVal CompId As Integer, ByVal BranchID As Integer) As DataSet
         Dim cn As New SqlClient.SqlConnection(ConStr)
@@ -153,6 +155,7 @@ Public Class CustomerGroupData
             StudGroupID = cmd.Parameters("@CustGroupID").Value
             Return StudGroupID
         Catch ex As Exception
+            Throw
         Finally
             If cn.State = ConnectionState.Open Then cn.Close()
         End Try
