@@ -66,8 +66,8 @@ Public Class DA_SMS
 
 #End Region 'ADD,Update,Delete SubGroup
     ''' <summary>
-    ''' Returns all settings rows. Because dt is created before the Try, a failed query yields an
-    ''' empty table rather than Nothing.
+    ''' Returns all settings rows. A failed query raises its exception to the caller rather than
+    ''' returning an empty table.
     ''' </summary>
     Public Shared Function GetData() As DataTable
 
@@ -88,7 +88,7 @@ Public Class DA_SMS
             cmd.Dispose()
             da.Dispose()
         Catch ex As Exception
-
+            Throw
         Finally
             If cn.State = ConnectionState.Open Then
                 cn.Close()
