@@ -37,11 +37,11 @@ Public Class DeleteItemHold
         Dim dt As DataTable
         com.Connection = con
 
-        com.CommandText = " SELECT Hold, UserAction, Barcode, ADesc, DateAction, OldQty, NewQty FROM Log WHERE DateAction BETWEEN @FromDate AND @ToDate"
-        ' CDate re-reads this dd/MM/yyyy text with the current culture's date order.
-        com.Parameters.AddWithValue("@FromDate", CDate(FromDate.ToString("dd/MM/yyyy") & " 00:00"))
-        ' The upper bound is 23:59:00 of Todate, and BETWEEN includes both ends.
-        com.Parameters.AddWithValue("@Todate", CDate(Todate.ToString("dd/MM/yyyy") & " 23:59"))
+        com.CommandText = " SELECT Hold, UserAction, Barcode, ADesc, DateAction, OldQty, NewQty FROM Log WHERE DateAction >= @FromDate AND DateAction < @ToDate"
+        ' The lower bound is midnight at the start of FromDate.
+        com.Parameters.AddWithValue("@FromDate", FromDate.Date)
+        ' The upper bound is midnight after Todate and is excluded, so all of Todate is included.
+        com.Parameters.AddWithValue("@Todate", Todate.Date.AddDays(1))
         ' An empty UserAction means entries for every action are returned.
         If UserAction <> String.Empty Then
             com.CommandText &= " AND (UserAction = @UserAction) "
@@ -78,6 +78,7 @@ Public Class DeleteItemHold
             adp.Fill(dt)
             Return dt
         Catch ex As Exception
+            Throw
         Finally
             com.Dispose()
             con.Dispose()
