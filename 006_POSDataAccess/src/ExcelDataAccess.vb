@@ -28,13 +28,15 @@ Public Class ExcelDataAccess
                 sqlcreatTemp += "BEGIN "
                 sqlcreatTemp += "CREATE TABLE [dbo].[TempTable] ("
 
-                ' Double maps to Float and String to Nvarchar(50). Any other type uses its .NET
-                ' type name as the SQL type.
+                ' Double maps to Float, String to Nvarchar(50) and Boolean to Bit. Any other type
+                ' uses its .NET type name as the SQL type.
                 For i = 0 To MyDataSet.Tables(0).Columns.Count - 1
                     If (MyDataSet.Tables(0).Columns(i).DataType.Name = "Double") Then
                         typeC = "Float"
                     ElseIf MyDataSet.Tables(0).Columns(i).DataType.Name = "String" Then
                         typeC = "Nvarchar"
+                    ElseIf MyDataSet.Tables(0).Columns(i).DataType.Name = "Boolean" Then
+                        typeC = "Bit"
                     Else
                         typeC = MyDataSet.Tables(0).Columns(i).DataType.Name
                     End If
@@ -80,6 +82,8 @@ Public Class ExcelDataAccess
             ' Any exception in the import returns 0, and 1 means success.
             numberColumn = 0
             Return numberColumn
+        Finally
+            cn.Dispose()
         End Try
     End Function
     Public Shared Function GetDataTempTable() As DataSet
