@@ -66,12 +66,13 @@ Public Class ExpenseData
         Else
             cmd.Parameters.AddWithValue("@Exp_Notes", Notes)
         End If
-        ' Exceptions from Open or the insert are caught here and not rethrown, so the call
-        ' completes either way.
+        ' Exceptions from Open or the insert are passed on to the caller; the connection is
+        ' closed either way.
         Try
             Conn.Open()
             cmd.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         Finally
             If Conn.State = ConnectionState.Open Then
                 Conn.Close()
@@ -106,6 +107,7 @@ Public Class ExpenseData
             Conn.Open()
             cmd.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         Finally
             If Conn.State = ConnectionState.Open Then
                 Conn.Close()
@@ -126,7 +128,7 @@ Public Class ExpenseData
             Conn.Open()
             cmd.ExecuteNonQuery()
         Catch ex As Exception
-
+            Throw
         Finally
             If Conn.State = ConnectionState.Open Then
                 Conn.Close()
