@@ -45,11 +45,10 @@ Public Class ExpenseReportData
         cmd.Parameters.AddWithValue("@CompID", CompID)
         cmd.Parameters.AddWithValue("@BranchID", BranchID)
 
-        ' PointNumber only switches this filter on. The bound point comes from PosFromTxt, not
-        ' from PointNumber.
+        ' A PointNumber of -1 switches this filter off; otherwise PointNumber is the bound point.
         If (PointNumber <> -1) Then
             strsql = strsql & " AND (Expenses.Point_ID = @point_No)"
-            cmd.Parameters.AddWithValue("@point_No", PosFromTxt(CompID, BranchID))
+            cmd.Parameters.AddWithValue("@point_No", PointNumber)
         End If
 
         If (ExpenseTypeID <> -1) Then
@@ -57,9 +56,9 @@ Public Class ExpenseReportData
             cmd.Parameters.AddWithValue("@Exp_Type_No", ExpenseTypeID)
         End If
 
-        ' The upper bound applies only when MaxValue is above 1, and the lower bound only when
+        ' The upper bound applies only when MaxValue is above 0, and the lower bound only when
         ' MinValue is above 0.
-        If MaxValue <> 0 And Not MaxValue <= 1 Then
+        If MaxValue <> 0 And Not MaxValue <= 0 Then
             strsql = strsql & " AND (Expenses.Exp_Value <= @EndExp_Value)"
             cmd.Parameters.AddWithValue("@EndExp_Value", MaxValue)
         End If
@@ -78,8 +77,7 @@ Public Class ExpenseReportData
     End Function
 
     ''' <summary>
-    ''' CompID and BranchID are used only to resolve the point through PosFromTxt; expenses are not
-    ''' filtered by company or branch here.
+    ''' CompID and BranchID limit the expenses and their points to one company and branch.
     ''' </summary>
     Public Shared Function Get_VlaueOfExpense(StartDate, EndDate, StarTime, EndTime, PointNumber, cmbExpenseType, CompID, BranchID) As DataTable
         Dim cmd As SqlCommand
@@ -97,10 +95,12 @@ Public Class ExpenseReportData
                                                                                "Company_Informations_1.Comp_EName,   Expenses.Exp_Value, Points_Informations.Point_AName, Company_Informations_1.Comp_Logo, " & _
                                    "Expenses.Exp_Date ,Expenses.Exp_Notes  " & _
                                    "FROM Expenses_Types " & vbCrLf & _
-                                   "LEFT JOIN  Expenses LEFT JOIN  Points_Informations ON Expenses.Point_ID = Points_Informations.Point_ID ON " & _
+                                   "LEFT JOIN  Expenses LEFT JOIN  Points_Informations ON Expenses.Point_ID = Points_Informations.Point_ID " & _
+                                   "AND Points_Informations.CompID = Expenses.CompID AND Points_Informations.BranchNo = Expenses.BranchID ON " & _
                                    "Expenses_Types.ExpType_ID = Expenses.Exp_Type_No LEFT JOIN   Company_Informations AS Company_Informations_1 ON " & _
                                    "Points_Informations.Company_ID = Company_Informations_1.Comp_ID  " & _
-                                   "WHERE     (Expenses.Exp_Date >= @StartExp_Date) AND (Expenses.Exp_Date <= @EndExp_Date) "
+                                   "WHERE     (Expenses.Exp_Date >= @StartExp_Date) AND (Expenses.Exp_Date <= @EndExp_Date) " & _
+                                   "AND Expenses.CompID = @CompID AND Expenses.BranchID = @BranchID "
 
 
         If (StarTime.ToString.Trim <> ":") Then
@@ -115,10 +115,13 @@ Public Class ExpenseReportData
         End If
 
 
+        cmd.Parameters.AddWithValue("@CompID", CompID)
+        cmd.Parameters.AddWithValue("@BranchID", BranchID)
+
         If (PointNumber <> -1) Then
             strSql = strSql & " AND (Expenses.Point_ID = @point_No)"
-            ' The bound point comes from PosFromTxt, not from PointNumber.
-            cmd.Parameters.AddWithValue("@point_No", PosFromTxt(CompID, BranchID))
+            ' The bound point is the selected PointNumber.
+            cmd.Parameters.AddWithValue("@point_No", PointNumber)
         End If
         If (cmbExpenseType <> -1) Then
             strSql = strSql & " AND (Expenses.Exp_Type_No = @Exp_Type_No) "
