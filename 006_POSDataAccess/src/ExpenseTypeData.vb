@@ -27,6 +27,7 @@ Public Class ExpenseTypeData
             ReturnValue = Command.Parameters("ReturnValue").Value
             Return ReturnValue
         Catch ex As Exception
+            Throw
         Finally
             If Connection.State = ConnectionState.Open Then
                 Connection.Close()
@@ -51,6 +52,7 @@ Public Class ExpenseTypeData
             Connection.Open()
             Command.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         Finally
             If Connection.State = ConnectionState.Open Then
                 Connection.Close()
@@ -75,6 +77,7 @@ Public Class ExpenseTypeData
             Connection.Open()
             Command.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         Finally
             If Connection.State = ConnectionState.Open Then
                 Connection.Close()
@@ -137,9 +140,12 @@ Expenses_Types WHERE ExpType_Activate = 1 and CompID = @CompID and BranchID =@Br
         Try
             Connection.Open()
             Command.ExecuteScalar()
-            Value = Command.Parameters("@ExpTypeID").Value
+            If Not IsDBNull(Command.Parameters("@ExpTypeID").Value) Then
+                Value = Command.Parameters("@ExpTypeID").Value
+            End If
             Return Value
         Catch ex As Exception
+            Throw
         Finally
             If Connection.State = ConnectionState.Open Then
                 Connection.Close()
