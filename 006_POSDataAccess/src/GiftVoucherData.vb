@@ -63,10 +63,13 @@ Public Class GiftVoucherData
         Dim ReturnValue As Integer
         sqlCommand.Parameters.AddWithValue("ReturnValue", ReturnValue)
         sqlCommand.Parameters("ReturnValue").Direction = ParameterDirection.ReturnValue
-        Conn.Open()
-        sqlCommand.ExecuteNonQuery()
-        ReturnValue = sqlCommand.Parameters("ReturnValue").Value
-        If Conn.State = ConnectionState.Open Then Conn.Close()
+        Try
+            Conn.Open()
+            sqlCommand.ExecuteNonQuery()
+            ReturnValue = sqlCommand.Parameters("ReturnValue").Value
+        Finally
+            If Conn.State = ConnectionState.Open Then Conn.Close()
+        End Try
 
         Return ReturnValue
 
