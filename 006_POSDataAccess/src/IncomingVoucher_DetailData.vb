@@ -20,6 +20,7 @@ Public Class IncomingVoucher_DetailData
             Conn.Open()
             sqlCommand.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         Finally
             If Conn.State = ConnectionState.Open Then Conn.Close()
         End Try
@@ -44,6 +45,7 @@ Public Class IncomingVoucher_DetailData
             Conn.Open()
             sqlCommand.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         Finally
             If Conn.State = ConnectionState.Open Then Conn.Close()
         End Try
@@ -62,6 +64,7 @@ Public Class IncomingVoucher_DetailData
             Conn.Open()
             sqlCommand.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         Finally
             If Conn.State = ConnectionState.Open Then Conn.Close()
         End Try
