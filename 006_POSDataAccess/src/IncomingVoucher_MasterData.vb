@@ -19,6 +19,7 @@ Public Class IncomingVoucher_MasterData
             Conn.Open()
             sqlCommand.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         Finally
             If Conn.State = ConnectionState.Open Then Conn.Close()
         End Try
@@ -41,6 +42,7 @@ Public Class IncomingVoucher_MasterData
             Conn.Open()
             sqlCommand.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         Finally
             If Conn.State = ConnectionState.Open Then Conn.Close()
         End Try
