@@ -21,6 +21,7 @@ Public Class IncomingVouchers_Master
             Conn.Open()
             sqlCmd.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         Finally
             If Conn.State = ConnectionState.Open Then Conn.Close()
         End Try
@@ -47,6 +48,7 @@ Public Class IncomingVouchers_Master
             Conn.Open()
             sqlCmd.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         Finally
             If Conn.State = ConnectionState.Open Then Conn.Close()
         End Try
@@ -73,6 +75,7 @@ Public Class IncomingVouchers_Master
             Conn.Open()
             Dt.Load(sqlCmd.ExecuteReader())
         Catch ex As Exception
+            Throw
         Finally
             If Conn.State = ConnectionState.Open Then Conn.Close()
         End Try
@@ -93,6 +96,7 @@ Public Class IncomingVouchers_Master
             Conn.Open()
             sqlCmd.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         Finally
             If Conn.State = ConnectionState.Open Then Conn.Close()
         End Try
