@@ -177,8 +177,11 @@ Partial Public Class InvoiceDataAcces
         con.Open()
         Try
             cmd.ExecuteNonQuery()
-            Dim i As Integer = 1
+            CashDrawe_Action = 1
         Catch ex As Exception
+        Finally
+            con.Close()
+            cmd.Dispose()
         End Try
 
     End Function
@@ -222,7 +225,7 @@ Partial Public Class InvoiceDataAcces
             con.Close()
         End If
         ' The connection opens outside the Try, so a connection error reaches the caller. An error
-        ' during Fill makes the function return Nothing.
+        ' during Fill makes the function return an empty table.
         con.Open()
         Dim dt As New DataTable
         cmd.CommandText = st + " ORDER BY  ID ASC"
@@ -232,6 +235,7 @@ Partial Public Class InvoiceDataAcces
             da.Fill(dt)
             Return dt
         Catch ex As Exception
+            Return New DataTable
         Finally
             cmd.Dispose()
             con.Dispose()
@@ -452,26 +456,27 @@ Partial Public Class InvoiceDataAcces
 
     Public Shared Function DeleteDuplicateInvoice(ByVal InvNo As Integer) As Integer
 
+        Dim con As New SqlConnection(ConStr)
+        Dim cmd As New SqlCommand
         Try
-            Dim con As New SqlConnection(ConStr)
-            Dim cmd As New SqlCommand
             Dim i As Integer = 0
 
-            ' For every invoice number that appears more than once in masterinvoice, this deletes
-            ' each row whose point_No equals the highest point_No among its copies, across all
-            ' invoices. For example, invoice 500 on points 1 and 2 loses its point 2 row, and
-            ' copies on points 1, 2 and 2 lose both point 2 rows. SELECT INTO fails if tb1 or tbl3
-            ' already exist, so the two drops at the end must stay.
-            cmd.CommandText = "Select  invoice_no, ISNULL(COUNT(invoice_no) ,0)'CountNo' into tb1  From masterinvoice  Group By invoice_no " &
-                                " HAVING COUNT(invoice_no) > 1  Select  masterinvoice.invoice_no, max(point_No)As point_No into tbl3  " &
+            ' If InvNo appears more than once in masterinvoice on more than one point, this deletes
+            ' each of its rows whose point_No equals the highest point_No among its copies.
+            ' For example, invoice 500 on points 1 and 2 loses its point 2 row, copies on points
+            ' 1, 2 and 2 lose both point 2 rows, and copies all on one point are kept. SELECT INTO
+            ' fails if #tb1 or #tbl3 already exist in the session, so the two drops at the end must stay.
+            cmd.CommandText = "Select  invoice_no, ISNULL(COUNT(invoice_no) ,0)'CountNo' into #tb1  From masterinvoice  WHERE invoice_no = @InvNo  Group By invoice_no " &
+                                " HAVING COUNT(invoice_no) > 1  Select  masterinvoice.invoice_no, max(point_No)As point_No into #tbl3  " &
                                 " From masterinvoice  " &
-                                " inner Join tb1 on masterinvoice.Invoice_No=tb1.invoice_no " &
-                                " GROUP BY masterinvoice.invoice_no  delete w from   masterinvoice w  " &
-                                " inner Join tbl3  " &
-                                " On w.invoice_no=tbl3.invoice_no And  " &
-                                " w.point_No = tbl3.point_No " &
-                                " drop table tbl3 " &
-                                " drop table tb1" & vbTab & " "
+                                " inner Join #tb1 on masterinvoice.Invoice_No=#tb1.invoice_no " &
+                                " GROUP BY masterinvoice.invoice_no  HAVING MIN(masterinvoice.point_No) < MAX(masterinvoice.point_No)  delete w from   masterinvoice w  " &
+                                " inner Join #tbl3  " &
+                                " On w.invoice_no=#tbl3.invoice_no And  " &
+                                " w.point_No = #tbl3.point_No " &
+                                " drop table #tbl3 " &
+                                " drop table #tb1" & vbTab & " "
+            cmd.Parameters.AddWithValue("@InvNo", InvNo)
 
             cmd.Connection = con
             con.Open()
@@ -480,6 +485,9 @@ Partial Public Class InvoiceDataAcces
 
         Catch ex As Exception
 
+        Finally
+            con.Close()
+            cmd.Dispose()
         End Try
     End Function
 
@@ -503,6 +511,9 @@ Partial Public Class InvoiceDataAcces
             i = 1
         Catch ex As Exception
 
+        Finally
+            con.Close()
+            cmd.Dispose()
         End Try
 
     End Function
