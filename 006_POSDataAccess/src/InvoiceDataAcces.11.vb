@@ -52,6 +52,7 @@ Partial Public Class InvoiceDataAcces
             End If
         End Try
         Try
+            If Saved = 0 Then Throw New Exception("Save Failed")
             For i As Integer = 0 To dtInformation.Rows.Count - 1
                 ' A Tax of -1 means no tax and is stored as 0.
                 If dtInformation.Rows(i)("Tax") <> -1 Then
@@ -85,6 +86,7 @@ Partial Public Class InvoiceDataAcces
             ' back to alternative products (tblncheck = 1).
             For i As Integer = 0 To dtInformation.Rows.Count - 1
                 tblnn = 0
+                y = 0
                 tbln.Rows.Clear()
                 tblncheck = 0
                 tbln = RelatedMaterialOfProductDataAcces.GetSubProductOnOpenConniction(oSqlConnection, tra, dtInformation.Rows(i)("P_ID"), CompID, BranchID)
@@ -106,8 +108,8 @@ Partial Public Class InvoiceDataAcces
                     ' matches.
                     If y > 1 Then
                         For j = 0 To dtInformation.Rows.Count - 1
-                            tbln = RelatedMaterialOfProductDataAcces.GetSubProductBarcod_AltratOnOpenConniction(oSqlConnection, tra, dtInformation.Rows(j)("P_ID"), CompID, BranchID)
-                            If tbln.Rows.Count > 0 Then
+                            Dim tblj As DataTable = RelatedMaterialOfProductDataAcces.GetSubProductBarcod_AltratOnOpenConniction(oSqlConnection, tra, dtInformation.Rows(j)("P_ID"), CompID, BranchID)
+                            If tblj.Rows.Count > 0 Then
                                 tblnn = tblnn + 1
                             End If
                         Next
@@ -141,7 +143,7 @@ Partial Public Class InvoiceDataAcces
                                 TaxValue = 0
                             End If
 
-                            ' A failure here is swallowed and does not roll back the order.
+                            ' A failure here rolls back the whole order.
                             Try
                                 RelatedMaterialOfProductDataAcces.addAltrativProduct(table_No, tbProduct.Rows(0)("P_Barcode"), tbProduct.Rows(0)("P_Unit_No"),
                                                                                    tbln.Rows(k)("Quntity") * dtInformation.Rows(i)("Quantity"),
@@ -150,6 +152,7 @@ Partial Public Class InvoiceDataAcces
                                                                                     tbProduct.Rows(0)("P_Price1"), dtInformation.Rows(i)("P_ID"), oSqlConnection, tra, CompID, BranchID)
 
                             Catch ex As Exception
+                                Throw
                             End Try
                             Try
                                 dt = ProductData.SelectProductManufacturingQtyOnOpenConniction(oSqlConnection, tra, dtInformation.Rows(i)("Barcode"), CompID, BranchID)
@@ -162,6 +165,7 @@ Partial Public Class InvoiceDataAcces
                                     ChangeQuantityDataAcces.ReducingQuantityOfProductByBarCodeAndQuantity(tbln.Rows(k)("Barcod_Altrat"), tbln.Rows(k)("Quntity"), oSqlConnection, tra, Store_No, CompID, BranchID)
                                 End If
                             Catch ex As Exception
+                                Throw
                             End Try
                         ElseIf tblncheck = 1 And tblnn = y Then
                             If tbProduct.Rows.Count > 0 Then
@@ -183,6 +187,7 @@ Partial Public Class InvoiceDataAcces
                                                                                     tbProduct.Rows(0)("P_Price1"), dtInformation.Rows(i)("P_ID"), oSqlConnection, tra, CompID, BranchID)
                                 ChangeQuantityDataAcces.ReducingQuantityOfProductByBarCodeAndQuantity(tbln.Rows(k)("P_Barcod"), dtInformation.Rows(i)("Quantity") / tbln.Rows(k)("Quntity"), oSqlConnection, tra, Store_No, CompID, BranchID)
                             Catch ex As Exception
+                                Throw
                             End Try
                         End If
 
