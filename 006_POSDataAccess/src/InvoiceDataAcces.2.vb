@@ -139,8 +139,8 @@ Partial Public Class InvoiceDataAcces
 
 
         ' With flag = 0 the header insert is skipped and result is set to 1, but line items, stock
-        ' and points still run. A failing insert is only logged, and only when LogFile.txt already
-        ' exists. Result stays 0, yet the rest still runs and commits.
+        ' and points still run. A failing insert is logged, and only when LogFile.txt already
+        ' exists. Result stays 0 and the whole transaction is rolled back below.
         If (flag <> 0) Then
             Try
                 oSqlCommand.ExecuteNonQuery()
@@ -158,6 +158,7 @@ Partial Public Class InvoiceDataAcces
         End If
         Dim SubProductCount As Integer
         Try
+            If result = 0 Then Throw New Exception("Save Failed")
 
             ' Only rows with IsReplP1P2 = False become SlaveInv rows. For other rows the P2 price
             ' is read, but no row is saved.
@@ -231,6 +232,7 @@ Partial Public Class InvoiceDataAcces
                     itemQty = 0
                     dtItemQty.Rows.Clear()
                     Dim ProductAlter As Integer = 0
+                    SubProductCount = 0
                     dtItemQty = RelatedMaterialOfProductDataAcces.GetSubProductOnOpenConniction(oSqlConnection, tra, dtInformation.Rows(ph)("P_ID"), CompID, Branch_No)
                     If dtItemQty.Rows.Count <= 0 Then
                         ProductAlter = 1
@@ -238,8 +240,7 @@ Partial Public Class InvoiceDataAcces
 
                         If dtItemQty.Rows.Count > 0 Then
                             Dim dtBarcodeProduct As DataTable = RelatedMaterialOfProductDataAcces.GetSubProductOnOpenConniction(oSqlConnection, tra, dtItemQty.Rows(0)("P_Barcod"), CompID, Branch_No)
-                            ' SubProductCount is declared outside the loops and is not reset per
-                            ' line. A line without alternatives sees the count left by an earlier
+                            ' SubProductCount is declared outside the loops and is reset for each
                             ' line.
                             SubProductCount = dtBarcodeProduct.Rows.Count
                             If SubProductCount = 1 Then
@@ -247,15 +248,15 @@ Partial Public Class InvoiceDataAcces
                             End If
                         End If
                         If SubProductCount > 1 Then
-                            ' itemQty counts invoice lines that have alternatives, and after this
-                            ' loop dtItemQty holds the alternatives of the last invoice line.
+                            ' itemQty counts invoice lines that have alternatives, and dtItemQty
+                            ' keeps the alternatives of the current invoice line.
                             ' Example: 3 sub-products and 3 such lines give SubProductCount =
                             ' itemQty = 3, which enables the alternative branch below.
                             For [iS] As Integer = 0 To dtInformation.Rows.Count - 1
 
-                                dtItemQty = RelatedMaterialOfProductDataAcces.GetSubProductBarcod_AltratOnOpenConniction(oSqlConnection, tra, dtInformation.Rows([iS])("P_ID"), CompID, Branch_No)
+                                Dim dtLineAlt As DataTable = RelatedMaterialOfProductDataAcces.GetSubProductBarcod_AltratOnOpenConniction(oSqlConnection, tra, dtInformation.Rows([iS])("P_ID"), CompID, Branch_No)
 
-                                If dtItemQty.Rows.Count > 0 Then
+                                If dtLineAlt.Rows.Count > 0 Then
                                     itemQty = itemQty + 1
                                 End If
                             Next
@@ -431,6 +432,8 @@ Partial Public Class InvoiceDataAcces
     ''' </summary>
     Public Function UpdateSlaveInvoice(ByVal Invoice_No As Integer, ByRef dtInformation As DataTable) As Integer
         Dim result As Integer = 1
+        oSqlConnection.Open()
+        tra = oSqlConnection.BeginTransaction()
         For indx As Integer = 0 To dtInformation.Rows.Count - 1
             oSqlCommand = New SqlCommand()
             oSqlCommand.CommandText = "UPDATE SlaveInv SET  Qty = @Qty ,Discount_Per=@Discount_Per,Tax_Per =@Tax_Per,Service_Per = @Service_Per,Sell_Price = @Sell_Price  where Inv_No =@Invoice_No "
@@ -441,8 +444,6 @@ Partial Public Class InvoiceDataAcces
             oSqlCommand.Parameters.AddWithValue("@Tax_Per", dtInformation.Rows(indx).Item("TaxV"))
             oSqlCommand.Parameters.AddWithValue("@Service_Per", dtInformation.Rows(indx).Item("ServicesV"))
             oSqlCommand.Parameters.AddWithValue("@Sell_Price", dtInformation.Rows(indx).Item("SalePrice"))
-            oSqlConnection.Open()
-            tra = oSqlConnection.BeginTransaction()
             oSqlCommand.Transaction = tra
         Next
         Try
@@ -451,7 +452,7 @@ Partial Public Class InvoiceDataAcces
             result = 0
             tra.Rollback()
         Finally
-            oSqlCommand.Dispose()
+            If oSqlCommand IsNot Nothing Then oSqlCommand.Dispose()
             If oSqlConnection.State <> ConnectionState.Closed Then oSqlConnection.Close()
             oSqlConnection.Dispose()
             tra.Dispose()
