@@ -215,6 +215,7 @@ Public Class CompanyData
             CompNo = cmd.Parameters("@CompNo").Value
             Return CompNo
         Catch ex As Exception
+            Throw
         Finally
             If con.State = ConnectionState.Open Then
                 con.Close()
