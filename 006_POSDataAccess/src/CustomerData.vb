@@ -219,6 +219,8 @@ BranchIDCallCenter=@BranchIDCallCenter where Cust_ID=@CustID and CompID=@CompID 
 
         Catch ex As Exception
 
+        Finally
+            MyConnection.Close()
         End Try
 
     End Function
@@ -347,6 +349,8 @@ where ID=@ID And No=@No  And P_Date=@P_Date"
 
         Catch ex As Exception
             Throw
+        Finally
+            MyConnection.Close()
         End Try
     End Function
 
@@ -1187,9 +1191,9 @@ and  BranchID = @BranchID "
             CustID = CInt(Command.Parameters("@CustID").Value)
             SelectLastSrl_Customer = CustID
         Catch ex As Exception
-
+            Throw
         Finally
-
+            MyConnection.Close()
         End Try
     End Function
 
@@ -1213,7 +1217,7 @@ and  BranchID = @BranchID "
                 Return CInt(MyCommand.ExecuteScalar)
             End If
         Finally
-
+            MyConnection.Close()
         End Try
 
     End Function
