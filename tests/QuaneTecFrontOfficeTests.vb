@@ -563,6 +563,26 @@ Public Class QuaneTecFrontOfficeTests
                       End Sub)
     End Sub
 
+    ' A car's service history shows, for each category, the line of the car's latest invoice:
+    ' the item fitted last and its quantity, not the largest value of each column.
+    <Fact>
+    Public Sub CarHistoryShowsTheLatestInvoiceLineOfEachCategory()
+        db.Scalar("INSERT INTO SubCategories (Sub_Cat_ID, Sub_Cat_ADesc, Sub_Cat_EDesc, Cat_No, CompID, BranchID) VALUES (187, N'Oil', N'Oil', 1, 1, 1)")
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_SubCat_No, CompID, BranchID) VALUES (N'CH871', N'CH871', N'Synthetic', N'Synthetic', 187, 1, 1), (N'CH872', N'CH872', N'Mineral', N'Mineral', 187, 1, 1)")
+        db.Scalar("INSERT INTO MasterInvoice (Invoice_No, Cust_CarNumber, CarOdometer, Sell_Date, Sell_Time) VALUES (98701, N'CAR-87', 20000, '2024-01-10', '2024-01-10 09:00'), (98702, N'CAR-87', 30000, '2024-06-10', '2024-06-10 09:00')")
+        db.Scalar("INSERT INTO SlaveInv (Inv_No, Item_Barcode, Ptoducts_Desc, Sub_Cat_ID, Qty) VALUES (98701, N'CH871', N'Synthetic', 187, 5), (98702, N'CH872', N'Mineral', 187, 4)")
+        Screens.OnSta(Sub()
+                          Using frm As New frmQueryingAboutCar
+                              frm.sCarNumber = "CAR-87"
+                              frm.Show()
+                              Dim rows = CType(frm.gvCarInformation.DataSource, DataTable).Rows
+                              Assert.Equal(1, rows.Count)
+                              Assert.Equal("Mineral", rows(0)("Productname"))
+                              Assert.Equal(4.0, CDbl(rows(0)("Qty")))
+                          End Using
+                      End Sub)
+    End Sub
+
     ' An open-price item (price 0) asks for its price: an amount typed with a thousands comma is
     ' taken whole.
     <Fact>
