@@ -23,7 +23,7 @@ Public Class ShortcutGroup
     ''' here.
     ''' </summary>
     Public Function ShorcutGroup_Delete(ByVal ShortcutGroup_ID, ByVal SubCatNo) As Integer
-        ShortcutGroupObj.ShorcutGroup_Delete(ShortcutGroup_ID, SubCatNo)
+        Return ShortcutGroupObj.ShorcutGroup_Delete(ShortcutGroup_ID, SubCatNo)
     End Function
 
     ''' <summary>
