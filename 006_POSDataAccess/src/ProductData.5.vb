@@ -153,7 +153,7 @@ Partial Public Class ProductData
     ''' <summary>
     ''' Writes an absolute quantity, not a change. Errors are swallowed, and nothing is returned.
     ''' </summary>
-    Public Shared Function UpdateCurrentQuantityProduct(ByVal p_BarCode As String, P_Current_Qnty As Integer, StoreNo As Integer, lastCost As Double,
+    Public Shared Function UpdateCurrentQuantityProduct(ByVal p_BarCode As String, P_Current_Qnty As Double, StoreNo As Integer, lastCost As Double,
                                                         CompID As Integer, BranchID As Integer)
         Dim Con As New SqlConnection(ConStr)
         Dim Cmd As New SqlCommand
@@ -222,7 +222,7 @@ Partial Public Class ProductData
 
 
     Public Shared Function UpdatePriceAndCostProduct(BarCode As String, SalePrice As String, Cost As String, TaxPer As String,
-                                                     P_Current_Qnty As Integer,
+                                                     P_Current_Qnty As Double,
                                                     P_ID As String, OldCheck As Integer, PADesc As String, ValidPeriod As String, PriceSale2 As Double, CompID As Integer, BranchID As Integer, Optional FromDate1 As Date = Nothing, Optional ToDate2 As Date = Nothing, Optional Cmb_BrachSelected As Integer = 0)
         ' Looks up the new BarCode first. If another product already has it, only prices and
         ' details are updated. If it is free, the product at P_ID takes BarCode as its barcode,
