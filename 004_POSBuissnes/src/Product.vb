@@ -635,7 +635,7 @@ Public Class Product
     Public Shared Function UpdatePriceAndCostProduct(ByVal p_BarCode As String,
                                     ByVal SalePrice As String,
                                     ByVal Cost As String,
-                                      ByVal TaxPer As String, ByVal P_Current_Qnty As Integer, ByVal P_ID As String, ByVal OldCheck As Integer, ByVal PADesc As String, ByVal ValidPeriod As String, ByVal PriceSale2 As Double, ByVal CompID As Integer, ByVal BranchID As Integer, Optional ByVal FromDate1 As Date = Nothing, Optional ByVal ToDate2 As Date = Nothing, Optional ByVal Cmb_BranchSelected As Integer = 0)
+                                      ByVal TaxPer As String, ByVal P_Current_Qnty As Double, ByVal P_ID As String, ByVal OldCheck As Integer, ByVal PADesc As String, ByVal ValidPeriod As String, ByVal PriceSale2 As Double, ByVal CompID As Integer, ByVal BranchID As Integer, Optional ByVal FromDate1 As Date = Nothing, Optional ByVal ToDate2 As Date = Nothing, Optional ByVal Cmb_BranchSelected As Integer = 0)
         Return ProductData.UpdatePriceAndCostProduct(p_BarCode,
                                                       SalePrice,
                                                    Cost, TaxPer, P_Current_Qnty, P_ID, OldCheck, PADesc, ValidPeriod, PriceSale2, CompID, BranchID, FromDate1, ToDate2, Cmb_BranchSelected)
