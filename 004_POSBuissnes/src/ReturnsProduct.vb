@@ -77,9 +77,6 @@ Public Class ReturnsProduct
         Dim DAICQ As New ChangeQuantityDataAcces
         Dim dtSubMaterial As New DataTable
 
-        'Increase quantity
-        DAICQ.IncreaseQuantityOfProduct(dtInformation, iStore_No)
-
         Dim Inv_No = ReturnsProductDataAcces.GetMaxMaster_ReturnsProductID
         Inv_No = Inv_No + 1
         ' The PayType argument is replaced by the pay type of the referenced sale, so the value
@@ -97,6 +94,11 @@ Public Class ReturnsProduct
         Dim IsOK As Boolean
 
         IsOK = AddNew_Master(Inv_No, iUser_No, ipoint_No, iCompany_No, iBranch_No, iStore_No, ReferanceInvoiceNo, CustomerNo, PayType, CardType)
+
+        'Increase quantity
+        If IsOK = True Then
+            DAICQ.IncreaseQuantityOfProduct(dtInformation, iStore_No)
+        End If
 
         For j As Integer = 0 To dtInformation.Rows.Count - 1
             Line = dtInformation.Rows(j)("IndexRow")
