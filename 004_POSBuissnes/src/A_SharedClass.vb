@@ -456,6 +456,7 @@ Public Class A_SharedClass
             isInternetConnected = False
         End Try
 
+        myPing.Dispose()
         Return isInternetConnected
     End Function
 
