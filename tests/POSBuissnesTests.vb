@@ -148,4 +148,27 @@ Public Class POSBuissnesTests
         Assert.Contains("3001", IO.File.ReadAllText(printed(0)))
     End Sub
 
+    ' A tax-exempt buyer's e-invoice (TaxType 2): a line of 2 at 5 with a 16% rate carries no tax,
+    ' and the invoice totals 10, as the till charged.
+    <Fact>
+    Public Sub TaxFreeBuyersElectronicInvoiceCarriesNoTax()
+        Dim details As New DataTable()
+        For Each c In {"Item_Barcode", "Tax_Per", "Qty", "Sell_Price", "discount_Per", "indexRow", "Ptoducts_Desc"}
+            details.Columns.Add(c, GetType(Object))
+        Next
+        details.Rows.Add("5001", 0.16, 2, 5, 0, 1, "Tea")
+        Dim tax As New TransferInvoiceToTax With {.invoiceNo = 5001, .serialNo = 5001, .invoiceDate = Date.Today, .paymentType = 1, .sellerName = "Corner shop",
+                                                  .sellerTaxNumber = 1234, .buyerName = "Embassy", .buyerTaxFree = True, .dtInvoiceDetails = details}
+        Try
+            fx.InFolder(Sub() Assert.True(tax.PreparingElectronicInvoiceNew()))
+        Finally
+            tax.buyerTaxFree = False
+        End Try
+        Dim xml As New Xml.XmlDocument()
+        xml.Load(IO.Path.Combine(fx.Folder, "TaxFilesFolder", "Invoice5001.xml"))
+        Assert.All(xml.GetElementsByTagName("cbc:TaxAmount").Cast(Of Xml.XmlNode)(), Sub(n) Assert.Equal("0", n.InnerText))
+        Assert.Equal("0", xml.GetElementsByTagName("cbc:Percent")(0).InnerText)
+        Assert.Equal("10", xml.GetElementsByTagName("cbc:PayableAmount")(0).InnerText)
+    End Sub
+
 End Class
