@@ -90,6 +90,23 @@ Public Class QuaneTecProductsTests
               End Sub)
         Assert.Equal(6, CInt(db.Scalar("SELECT P_Current_Qnty FROM Products WHERE P_ID = '7040001'")))
     End Sub
+    ' A weighed item counted at 2.5 in the stock count keeps 2.5 when the count is saved.
+    <Fact>
+    Public Sub StockCountKeepsAWeighedQuantity()
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_Tax, P_Cost, P_Current_Qnty, IsScale, CompID, BranchID) VALUES ('7090001', '7090001', 'Cheese', 'Cheese', 1, 2, 10, 1, 1, 1)")
+        OnSta(Sub()
+                  Using card As New frm_Products
+                      card.Show()
+                      card.cmbAllStores.SelectedValue = 1
+                      card.txtSearchBarcod.Text = "7090001"
+                      card.txtCurrentQuantity.Text = "2.5"
+                      CallPrivate(card, "btn_Add_Click", card.btn_Add, EventArgs.Empty)
+                      WhenOpen(Of frm_Msg)(Sub(m) m.Close())
+                      CallPrivate(card, "Btn_Save_Click", card.Btn_Save, EventArgs.Empty)
+                  End Using
+              End Sub)
+        Assert.Equal(2.5, CDbl(db.Scalar("SELECT P_Current_Qnty FROM Products WHERE P_ID = '7090001'")))
+    End Sub
     ' A barcode counted twice in the stock count adds up its counts: 3 and 4 of 10 at cost 2 give a
     ' difference of -3 that costs -6.
     <Fact>
