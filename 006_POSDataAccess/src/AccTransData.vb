@@ -100,7 +100,7 @@ Public Class AccTransData
                     "SUM(ROUND(((S.Qty * S.Sell_Price) *  (1 + S.Service_Per)*(1 + S.Tax_Per)),3) ) AS TotIWithTax, " & _
                     "0 AS TaxPer  , M.Branch_No   " & _
                     "FROM SlaveInv S WITH(NOLOCK) " & _
-                    "INNER JOIN Masterinvoice M  ON  M.Invoice_No = S.Inv_No  " & _
+                    "INNER JOIN Masterinvoice M  ON  M.Invoice_No = S.Inv_No and S.BranchNo = M.Branch_No  " & _
                     "INNER JOIN PaymentsTypes PT ON PT.Pymnt_Type_ID = M.payment_type_No " & _
                     "INNER JOIN Customers Cust ON Cust.Cust_ID = M.Customer_No  " & _
                     "INNER JOIN Products p  ON P.P_Barcode = S.Item_Barcode and S.BranchNo =p.BranchID " & _
@@ -111,8 +111,7 @@ Public Class AccTransData
                     "GROUP BY S.Inv_No,PT.ADesc ,PT.Pymnt_Type_ID  ,Cust.Cust_Name  , M.Branch_No ORDER BY S.Inv_No"
                 .Parameters.AddWithValue("@ToDate", ToDate)
             Else
-                ' Without BetweenDate the cut-off is the highest Invno posted for branch 0. This
-                ' subquery has no IsSale filter, so return postings count toward that maximum too.
+                ' Without BetweenDate the cut-off is the highest sale Invno posted for branch 0.
                 .CommandText = " SELECT S.Inv_No, PT.ADesc AS PaymentType,PT.Pymnt_Type_ID AS PayID,Cust.Cust_Name , " & _
                     "SUM( ROUND((S.Qty * S.Sell_Price),3) ) AS TotIWithoutTax , " & _
                     "SUM(ROUND(((S.Qty * S.Sell_Price) *  (1 - S.Service_Per))- (S.Qty * S.Sell_Price),3)) AS Service, " & _
@@ -123,11 +122,11 @@ Public Class AccTransData
                     "SUM(ROUND(((S.Qty * S.Sell_Price) *  (1 + S.Service_Per)*(1 + S.Tax_Per)),3) ) AS TotIWithTax, " & _
                     "0 AS TaxPer   , M.Branch_No  " & _
                     "FROM SlaveInv S WITH(NOLOCK)  " & _
-                    "INNER JOIN Masterinvoice M  ON  M.Invoice_No = S.Inv_No " & _
+                    "INNER JOIN Masterinvoice M  ON  M.Invoice_No = S.Inv_No and S.BranchNo = M.Branch_No " & _
                     "INNER JOIN PaymentsTypes PT ON PT.Pymnt_Type_ID = M.payment_type_No " & _
                     "INNER JOIN Customers Cust ON Cust.Cust_ID = M.Customer_No  " & _
-                    "INNER JOIN Products p  ON P.P_Barcode = S.Item_Barcode  " & _
-                    "WHERE  M.Branch_no = " & 0 & " AND M.Invoice_No > (SELECT ISNULL(MAX(Invno),0) FROM Tbl_TransSale WHERE BranchID=" & 0 & ")" & _
+                    "INNER JOIN Products p  ON P.P_Barcode = S.Item_Barcode and S.BranchNo =p.BranchID  " & _
+                    "WHERE  M.Branch_no = " & 0 & " AND M.Invoice_No > (SELECT ISNULL(MAX(Invno),0) FROM Tbl_TransSale WHERE BranchID=" & 0 & " and IsSale ='True' )" & _
                     " GROUP BY S.Inv_No,PT.ADesc ,PT.Pymnt_Type_ID ,Cust.Cust_Name  , M.Branch_No  ORDER BY S.Inv_No "
             End If
         End With
@@ -154,8 +153,8 @@ Public Class AccTransData
                         "INNER JOIN Masterinvoice M  ON  M.Invoice_No = S.Inv_No and S.BranchNo = M.Branch_No " & _
                         "INNER JOIN PaymentsTypes PT ON PT.Pymnt_Type_ID = M.payment_type_No " & _
                         "INNER JOIN Customers Cust ON Cust.Cust_ID = M.Customer_No  " & _
-                        "INNER JOIN Products p  ON P.P_Barcode = S.Item_Barcode  " & _
-                        "LEFT JOIN Tbl_TransSale ON Tbl_TransSale.Invno = M.Invoice_No   " & _
+                        "INNER JOIN Products p  ON P.P_Barcode = S.Item_Barcode and S.BranchNo =p.BranchID  " & _
+                        "LEFT JOIN Tbl_TransSale ON Tbl_TransSale.Invno = M.Invoice_No AND Tbl_TransSale.BranchID = M.Branch_No AND Tbl_TransSale.IsSale = 'True' " & _
                         "WHERE M.Branch_no = " & i & _
                         " AND M.Sell_Date <= @ToDate  " & _
                         "AND ISNULL(Tbl_TransSale.Invno,0) <> M.Invoice_No " & _
@@ -172,10 +171,10 @@ Public Class AccTransData
                         "SUM(ROUND(((S.Qty * S.Sell_Price) *  (1 + S.Service_Per)*(1 + S.Tax_Per)),3) ) AS TotIWithTax, " & _
                         "0 AS TaxPer  , M.Branch_No    " & _
                         "FROM SlaveInv S WITH(NOLOCK)  " & _
-                        "INNER JOIN Masterinvoice M  ON  M.Invoice_No = S.Inv_No " & _
+                        "INNER JOIN Masterinvoice M  ON  M.Invoice_No = S.Inv_No and S.BranchNo = M.Branch_No " & _
                         "INNER JOIN PaymentsTypes PT ON PT.Pymnt_Type_ID = M.payment_type_No " & _
                         "INNER JOIN Customers Cust ON Cust.Cust_ID = M.Customer_No  " & _
-                        "INNER JOIN Products p  ON P.P_Barcode = S.Item_Barcode  " & _
+                        "INNER JOIN Products p  ON P.P_Barcode = S.Item_Barcode and S.BranchNo =p.BranchID  " & _
                         "WHERE  M.Branch_no = " & i & _
                         " AND M.Invoice_No > (SELECT ISNULL(MAX(Invno),0) FROM Tbl_TransSale WHERE BranchID = " & i & " and IsSale ='True' )" & _
                         " GROUP BY S.Inv_No,PT.ADesc ,PT.Pymnt_Type_ID ,Cust.Cust_Name  , M.Branch_No ORDER BY S.Inv_No "
@@ -208,8 +207,8 @@ Public Class AccTransData
                 If BetweenDate Then
                     ' PaymentsTypes is left-joined, so a return with no matching payment type
                     ' still appears, with PaymentType and PayID null. With BetweenDate, a return
-                    ' is excluded only if its number appears anywhere in Tbl_TransSale, regardless
-                    ' of branch or IsSale.
+                    ' is excluded only if its number is posted in Tbl_TransSale as a return of the
+                    ' same branch.
                     .CommandText = " SELECT S.Slave_No  as Inv_No , PT.ADesc AS PaymentType,PT.Pymnt_Type_ID AS PayID,Cust.Cust_Name , " & _
                                        "SUM( ROUND((S.Qty * S.Sell_Price),3) ) AS TotIWithoutTax ," & _
                                        "SUM(ROUND(((S.Qty * S.Sell_Price) *  (1 - S.Service_Per))- (S.Qty * S.Sell_Price),3)) AS Service," & _
@@ -217,11 +216,11 @@ Public Class AccTransData
                                        " MIN(M.Return_Date)  AS FromDate , MAX(M.Return_Date) AS ToDate,  " & _
                                        "SUM(ROUND((S.Qty * S.Sell_Price)*(1 - S.Discount_Per) - ((S.Qty * S.Sell_Price) *  (1 - S.Discount_Per)*(1 + S.Service_Per)*(1 - S.Tax_Per)),3)) AS Tax," & "SUM(round(((S.Qty * S.Sell_Price) *  (1 + S.Service_Per)*(1 + S.Tax_Per)),3) ) AS TotIWithTax, " & "0 AS TaxPer  " & _
                                        "FROM slaveReturnsProduct S WITH(NOLOCK) " & _
-                                       "INNER JOIN MasterReturnsProduct M  ON  M.Master_No = S.Slave_No " & _
+                                       "INNER JOIN MasterReturnsProduct M  ON  M.Master_No = S.Slave_No and S.BranchNo = M.Branch_No " & _
                                        "LEFT OUTER JOIN PaymentsTypes PT ON PT.Pymnt_Type_ID = M.payType " & _
                                        "INNER JOIN Customers Cust ON Cust.Cust_ID = M.CustomerNo  " & _
                                        "INNER JOIN Products p  ON P.P_Barcode = S.Item_Barcode and M.Branch_no = p.BranchID " & _
-                                       "LEFT JOIN Tbl_TransSale ON Tbl_TransSale.Invno = M.Master_No  " & _
+                                       "LEFT JOIN Tbl_TransSale ON Tbl_TransSale.Invno = M.Master_No AND Tbl_TransSale.BranchID = M.Branch_No AND Tbl_TransSale.IsSale = 'False'  " & _
                                        "WHERE M.Branch_no = @BranchID" & _
                                        " AND M.Return_Date <= @ToDate  " & _
                                        "AND ISNULL(Tbl_TransSale.Invno,0) <> M.Master_No " & _
@@ -238,10 +237,10 @@ Public Class AccTransData
                         " SUM(ROUND((S.Qty * S.Sell_Price)*(1 - S.Discount_Per) - ((S.Qty * S.Sell_Price) *  " & _
                         "(1 - S.Discount_Per)*(1 + S.Service_Per)*(1 - S.Tax_Per)),3)) AS Tax," & "SUM(round(((S.Qty * S.Sell_Price) *  (1 + S.Service_Per)*(1 + S.Tax_Per)),3) ) AS TotIWithTax, " & "0 as TaxPer  " & _
                         "FROM slaveReturnsProduct S WITH(NOLOCK)  " & _
-                        "INNER JOIN MasterReturnsProduct M  ON  M.Master_No = S.Slave_No " & _
+                        "INNER JOIN MasterReturnsProduct M  ON  M.Master_No = S.Slave_No and S.BranchNo = M.Branch_No " & _
                         "LEFT OUTER JOIN PaymentsTypes PT ON PT.Pymnt_Type_ID = M.payType " & _
                         "INNER JOIN Customers Cust ON Cust.Cust_ID = M.CustomerNo  " & _
-                        "INNER JOIN Products p  ON P.P_Barcode = S.Item_Barcode  " & _
+                        "INNER JOIN Products p  ON P.P_Barcode = S.Item_Barcode and M.Branch_no = p.BranchID  " & _
                         "WHERE M.Branch_no = @BranchID" & _
                         " AND M.Master_No > (SELECT ISNULL(MAX(Invno),0)FROM Tbl_TransSale where IsSale = 'False' and BranchID = @BranchID" & " ) " & _
                        " GROUP BY S.Slave_No,PT.ADesc ,PT.Pymnt_Type_ID ,Cust.Cust_Name ,M.Branch_no  ORDER BY S.Slave_No  "
@@ -282,18 +281,17 @@ Public Class AccTransData
                         "SUM(ROUND(((S.Qty * S.Sell_Price) *  (1 + S.Service_Per)*(1 + S.Tax_Per)),3) ) AS TotIWithTax, " & _
                         "0 AS TaxPer  " & _
                         "FROM slaveReturnsProduct S WITH(NOLOCK) " & _
-                        "INNER JOIN MasterReturnsProduct M  ON  M.Master_No = S.Slave_No " & _
+                        "INNER JOIN MasterReturnsProduct M  ON  M.Master_No = S.Slave_No and S.BranchNo = M.Branch_No " & _
                         "INNER JOIN PaymentsTypes PT ON PT.Pymnt_Type_ID = M.payType " & _
                         "INNER JOIN Customers Cust ON Cust.Cust_ID = M.CustomerNo  " & _
-                        "INNER JOIN Products p  ON P.P_Barcode = S.Item_Barcode  " & _
-                        "LEFT JOIN Tbl_TransSale on Tbl_TransSale.Invno = M.Master_No  " & _
+                        "INNER JOIN Products p  ON P.P_Barcode = S.Item_Barcode and M.Branch_no = p.BranchID  " & _
+                        "LEFT JOIN Tbl_TransSale on Tbl_TransSale.Invno = M.Master_No AND Tbl_TransSale.BranchID = M.Branch_No AND Tbl_TransSale.IsSale = 'False'  " & _
                         "WHERE M.Branch_no = " & 0 & _
                         " AND M.Return_Date <= @ToDate  " & _
                         "AND ISNULL(Tbl_TransSale.Invno,0) <> M.Master_No " & _
                         "GROUP BY S.Slave_No,PT.ADesc ,PT.Pymnt_Type_ID  ,Cust.Cust_Name ,M.Branch_no ORDER BY S.Slave_No "
             Else
-                ' The cut-off subquery has no IsSale filter, so the highest posted number of
-                ' either kind for the branch sets the limit.
+                ' The cut-off is the highest return number posted for the branch.
                 .CommandText = " SELECT S.Slave_No, PT.ADesc AS PaymentType,PT.Pymnt_Type_ID AS PayID,Cust.Cust_Name , " & _
                                "SUM(ROUND((S.Qty * S.Sell_Price),3) ) AS TotIWithoutTax , " & _
                                "SUM(ROUND(((S.Qty * S.Sell_Price) *  (1 - S.Service_Per))- (S.Qty * S.Sell_Price),3)) AS Service, " & _
@@ -304,12 +302,12 @@ Public Class AccTransData
                                "SUM(ROUND(((S.Qty * S.Sell_Price) * (1 + S.Service_Per)*(1 + S.Tax_Per)),3) ) AS TotIWithTax, " & _
                                "0 AS TaxPer  " & _
                                "FROM slaveReturnsProduct S WITH(NOLOCK)  " & _
-                               "INNER JOIN MasterReturnsProduct M  ON  M.Master_No = S.Slave_No " & _
+                               "INNER JOIN MasterReturnsProduct M  ON  M.Master_No = S.Slave_No and S.BranchNo = M.Branch_No " & _
                                "INNER JOIN PaymentsTypes PT ON PT.Pymnt_Type_ID = M.payType " & _
                                "INNER JOIN Customers Cust ON Cust.Cust_ID = M.CustomerNo  " & _
-                               "INNER JOIN Products p  ON P.P_Barcode = S.Item_Barcode  " & _
+                               "INNER JOIN Products p  ON P.P_Barcode = S.Item_Barcode and M.Branch_no = p.BranchID  " & _
                                "WHERE M.Branch_no = " & 0 & _
-                               " AND M.Master_No > (SELECT ISNULL(MAX(Invno),0)FROM Tbl_TransSale WHERE BranchID = " & 0 & " ) " & _
+                               " AND M.Master_No > (SELECT ISNULL(MAX(Invno),0)FROM Tbl_TransSale WHERE IsSale = 'False' and BranchID = " & 0 & " ) " & _
                               " GROUP BY S.Slave_No,PT.ADesc ,PT.Pymnt_Type_ID ,Cust.Cust_Name ,M.Branch_no  ORDER BY S.Slave_No  "
             End If
             .Parameters.AddWithValue("@ToDate", ToDate)
@@ -331,11 +329,11 @@ Public Class AccTransData
                         " MIN(M.Return_Date)  AS FromDate , MAX(M.Return_Date) AS ToDate,  " & _
                         "SUM(ROUND((S.Qty * S.Sell_Price)*(1 - S.Discount_Per) - ((S.Qty * S.Sell_Price) *  (1 - S.Discount_Per)*(1 + S.Service_Per)*(1 - S.Tax_Per)),3)) AS Tax," & "SUM(ROUND(((S.Qty * S.Sell_Price) *  (1 + S.Service_Per)*(1 + S.Tax_Per)),3) ) AS TotIWithTax, " & "0 AS TaxPer  " & _
                         "FROM slaveReturnsProduct S WITH(NOLOCK) " & _
-                        "INNER JOIN MasterReturnsProduct M  ON  M.Master_No = S.Slave_No " & _
+                        "INNER JOIN MasterReturnsProduct M  ON  M.Master_No = S.Slave_No and S.BranchNo = M.Branch_No " & _
                         "INNER JOIN PaymentsTypes PT ON PT.Pymnt_Type_ID = M.payType " & _
                         "INNER JOIN Customers Cust ON Cust.Cust_ID = M.CustomerNo  " & _
-                        "INNER JOIN Products p  ON P.P_Barcode = S.Item_Barcode  " & _
-                        "LEFT JOIN Tbl_TransSale ON Tbl_TransSale.Invno = M.Master_No  " & _
+                        "INNER JOIN Products p  ON P.P_Barcode = S.Item_Barcode and M.Branch_no = p.BranchID  " & _
+                        "LEFT JOIN Tbl_TransSale ON Tbl_TransSale.Invno = M.Master_No AND Tbl_TransSale.BranchID = M.Branch_No AND Tbl_TransSale.IsSale = 'False'  " & _
                         "WHERE M.Branch_no = " & i & _
                         " AND M.Return_Date <= @ToDate  " & _
                         "AND ISNULL(Tbl_TransSale.Invno,0) <> M.Master_No " & _
@@ -350,10 +348,10 @@ Public Class AccTransData
                         " SUM(ROUND((S.Qty * S.Sell_Price)*(1 - S.Discount_Per) - ((S.Qty * S.Sell_Price) *  " & _
                         "(1 - S.Discount_Per)*(1 + S.Service_Per)*(1 - S.Tax_Per)),3)) AS Tax," & "SUM(ROUND(((S.Qty * S.Sell_Price) *  (1 + S.Service_Per)*(1 + S.Tax_Per)),3) ) AS TotIWithTax, " & "0 AS TaxPer  " & _
                         "FROM slaveReturnsProduct S WITH(NOLOCK)  " & _
-                        "INNER JOIN MasterReturnsProduct M  ON  M.Master_No = S.Slave_No " & _
+                        "INNER JOIN MasterReturnsProduct M  ON  M.Master_No = S.Slave_No and S.BranchNo = M.Branch_No " & _
                         "INNER JOIN PaymentsTypes PT ON PT.Pymnt_Type_ID = M.payType " & _
                         "INNER JOIN Customers Cust ON Cust.Cust_ID = M.CustomerNo  " & _
-                        "INNER JOIN Products p  ON P.P_Barcode = S.Item_Barcode  " & _
+                        "INNER JOIN Products p  ON P.P_Barcode = S.Item_Barcode and M.Branch_no = p.BranchID  " & _
                         "WHERE M.Branch_no = " & i & _
                         " AND M.Master_No > (SELECT ISNULL(MAX(Invno),0)FROM Tbl_TransSale WHERE IsSale = 'False' and BranchID = " & i & " ) " & _
                       " GROUP BY S.Slave_No,PT.ADesc ,PT.Pymnt_Type_ID ,Cust.Cust_Name ,M.Branch_no  ORDER BY S.Slave_No  "
