@@ -67,4 +67,30 @@ Public Class SqlServerTests
         SqlConnection.ClearAllPools()
         Assert.Equal("Before", BankData.SelectBankInformations_ByID(900).Tables(0).Rows(0)("Bank_EName"))
     End Sub
+
+    ' A sale of 3 from a stock of 5 that may not go below zero leaves 2.
+    <Fact>
+    Public Sub SaleFromAStockThatMayNotGoBelowZeroLeavesTheRest()
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_Current_Qnty, QtyLessThanZero, CompID, BranchID) VALUES (N'QZ1', N'QZ1', N'Oil', 5, 1, 1, 1)")
+        Dim lines As New DataTable()
+        lines.Columns.Add("IsReplP1P2", GetType(Boolean))
+        lines.Columns.Add("P_ID")
+        lines.Columns.Add("Quantity", GetType(Double))
+        lines.Rows.Add(False, "QZ1", 3)
+        Using cn As New SqlConnection(SharedModule.ConStr(False))
+            cn.Open()
+            Dim tra = cn.BeginTransaction()
+            ChangeQuantityDataAcces.ReducingQuantityOfProductOnOpenConniction(cn, tra, lines, 1, 1, 1)
+            tra.Commit()
+        End Using
+        Assert.Equal(2.0, CDbl(db.Scalar("SELECT P_Current_Qnty FROM Products WHERE P_ID = N'QZ1'")))
+    End Sub
+
+    ' A line that the cashier set to 0 leaves its held order.
+    <Fact>
+    Public Sub ZeroedLineIsDeletedFromItsHold()
+        db.Scalar("INSERT INTO SlaveTable (Table_No, Item_Barcode, Qty, IndexRow) VALUES (77, N'HD1', 0, 1)")
+        Assert.True(ChangeQuantityDataAcces.DeleteItemFromSlaveTableByHoldNumber("HD1", 77))
+        Assert.Equal(0, CInt(db.Scalar("SELECT COUNT(*) FROM SlaveTable WHERE Table_No = 77")))
+    End Sub
 End Class
