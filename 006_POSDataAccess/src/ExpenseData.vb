@@ -208,11 +208,14 @@ Public Class ExpenseData
         Try
             Conn.Open()
             cmd.ExecuteScalar()
-            ' With no expenses for the branch, MAX is NULL and assigning DBNull to Integer throws.
-            ' The catch absorbs it, and the function returns 0, as it does on any failure.
-            NoExpID = cmd.Parameters("@ExpID").Value
+            ' With no expenses for the branch, MAX is NULL and the function returns 0. Any
+            ' failure is passed on to the caller.
+            If Not IsDBNull(cmd.Parameters("@ExpID").Value) Then
+                NoExpID = cmd.Parameters("@ExpID").Value
+            End If
             Return NoExpID
         Catch ex As Exception
+            Throw
         Finally
             If Conn.State = ConnectionState.Open Then
                 Conn.Close()
