@@ -78,6 +78,15 @@ Public Class QuaneTecMenuScreensTests
         Assert.Contains("van fuel", File.ReadAllText(Directory.GetFiles(spool).Single()))
     End Sub
 
+    ' The report of a chosen point lists that point's expenses, not those of the till's own point.
+    <Fact>
+    Public Sub ExpenseReportOfAChosenPointListsThatPointsExpenses()
+        db.Scalar("INSERT INTO Expenses_Types (ExpType_ID, ExpType_ADesc, ExpType_EDesc, ExpType_Activate, CompID, BranchID) VALUES (63, N'Ice', N'Ice', 1, 1, 1)")
+        db.Scalar("INSERT INTO Expenses (Exp_ID, Exp_Type_No, Exp_Value, Exp_Notes, Exp_Date, Point_Deducte, Point_ID, UserNo, CompID, BranchID) VALUES (63, 63, 4, N'ice of point 2', GETDATE(), 1, 2, 1, 1, 1)")
+        Dim dt = ExpenseReport.dtAllExpenseReport(Date.Today.ToShortDateString, Date.Today.ToShortDateString, ":", ":", 2, -1, 0, 0)
+        Assert.Equal({"ice of point 2"}, dt.Rows.Cast(Of DataRow)().Select(Function(r) r("Exp_Notes").ToString))
+    End Sub
+
     ' A branch is refused without its type, then added with the next number.
     <Fact>
     Public Sub BranchIsAddedWithItsType()
