@@ -158,6 +158,26 @@ Public Class SchemaTests
         Assert.Equal("Tea", ProductData.SearchProductByName("Te", 1, 1).Tables(0).Rows(0)("P_EDesc"))
     End Sub
 
+    ' Two lines sold as the parts of one base product (8210: 8211 x2 and 8212 x4) each take their
+    ' own share of the base out of stock: 4 / 2 + 4 / 4 = 3.
+    <Fact>
+    Public Sub InvoiceLinesOfOneBaseProductEachTakeTheirOwnShare()
+        For Each p In {"8210", "8211", "8212"}
+            db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_SubCat_No, P_Cat_No, P_Unit_No, P_Tax, P_Price1, P_Cost, P_Current_Qnty, CompID, BranchID) VALUES (N'" & p & "', N'" & p & "', N'Part', N'Part', 1, 1, 1, 1, 5, 2, 10, 1, 1)")
+        Next
+        db.Scalar("INSERT INTO Altratv_item_of_prodact (P_Barcod, Barcod_Altrat, Quntity, Sub_Cat_ID, CompID, BranchID) VALUES (N'8210', N'8211', 2, 1, 1, 1)")
+        db.Scalar("INSERT INTO Altratv_item_of_prodact (P_Barcod, Barcod_Altrat, Quntity, Sub_Cat_ID, CompID, BranchID) VALUES (N'8210', N'8212', 4, 1, 1, 1)")
+        Dim lines As New DataTable
+        For Each c In {"IndexRow", "IsReplP1P2", "SalePrice", "P2", "Tax", "Barcode", "ItemName", "G_ID", "Unit_No", "Quantity", "Services", "P_Cost", "Discount", "OfferQty", "OfferPrice", "P_ID"}
+            lines.Columns.Add(c)
+        Next
+        lines.Rows.Add(1, False, 5, 5, 0, "8211", "Part", 1, 1, 4, 0, 2, 0, 0, 0, "8211")
+        lines.Rows.Add(2, False, 5, 5, 0, "8212", "Part", 1, 1, 4, 0, 2, 0, 0, 0, "8212")
+        Assert.Equal(1, New InvoiceDataAcces().AddNew_MasterInvoice(82, Date.Today, Date.Now, 1, 1, 1, 1, 1, 1, 1, Date.Today.Year, 40, 1, 1, 1, -1, "-1", "-1", "-1", -1, -1, 40, "-1",
+                                                                   lines, "", "", "", "", "", "", "0", 1, 0, "", 0, 1, 1, -1, False, "0", False))
+        Assert.Equal(7, CInt(db.Scalar("SELECT P_Current_Qnty FROM Products WHERE P_ID = N'8210'")))
+    End Sub
+
     <Fact>
     Public Sub PurchaseLinesArePrintedWithTheirSupplier()
         db.Scalar("INSERT INTO Suppliers (Sup_ID, Sup_Name, CompID, BranchID) VALUES (90, N'Supplier 90', 1, 1)")
