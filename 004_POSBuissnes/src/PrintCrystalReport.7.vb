@@ -134,9 +134,9 @@ Partial Public Class PrintCrystalReport
         Report.SetParameterValue("NoMaster", MasterReturnValue)
         ' A CasherID of -1 means all cashiers, so no name is appended.
         If CasherID <> -1 Then
-            Report.SetParameterValue("Cashier", "'" & ChangeReports("lblCashier") & "'" & "  " & Cashier_Name)
+            Report.SetParameterValue("Cashier", ChangeReports("lblCashier") & "  " & Cashier_Name)
         Else
-            Report.SetParameterValue("Cashier", "'" & ChangeReports("lblCashierAllUser") & "'")
+            Report.SetParameterValue("Cashier", ChangeReports("lblCashierAllUser"))
         End If
         ' A trimmed value of ":" means no time was picked, so the report shows the whole day
         ' starting at 00:00.
@@ -163,7 +163,7 @@ Partial Public Class PrintCrystalReport
             Report.SetParameterValue("PointNumber", PointNumber)
         Else
             If LanguageOfReportInSalesReportPage = 1 Then
-                Report.SetParameterValue("PointNumber", "'" & ChangeReports("lblPointNumber") & "'")
+                Report.SetParameterValue("PointNumber", ChangeReports("lblPointNumber"))
             Else
                 Report.SetParameterValue("PointNumber", "جميع نقاط البيع")
             End If
