@@ -27,8 +27,6 @@ Partial Public Class PrintCrystalReport
         Dim IsReturned As Integer = 0
         POSDataAccess.PrintCrystalReportDataAcces.Get_LastInvoiceInformation(InvoiceNumber, Dt, PosNo, "", "", -1, IsReturned, r_CompID, r_BranchID)
 
-        ReportSource = New ReportDocument
-
         ' A value of 1 uses the InvoiceCrystal template with labels from ChangeReports; any other
         ' value uses the Arabic template, whose order-type text is fixed below.
         If PrintOrderWithTDSLanguage = 1 Then
@@ -115,10 +113,11 @@ Partial Public Class PrintCrystalReport
         End Try
 
         ' One copy, collated, every page.
-        ReportSource.PrintToPrinter(1, True, 0, 0)
-
-        ReportSource.Close()
-        ReportSource.Dispose()
+        Try
+            ReportSource.PrintToPrinter(1, True, 0, 0)
+        Finally
+            CloseReportDocuments(ReportSource, Report, ReportArabic)
+        End Try
         GC.Collect()
         Dt.Dispose()
     End Sub
@@ -226,7 +225,7 @@ Partial Public Class PrintCrystalReport
 
     Public Shared Sub PrintKitchenReportFromScreenOrder(OrderNo As Integer, OrderType As String, PointName As String, PointId As Integer, NoteOrder As String)
         Dim dt As New DataTable
-        Dim report As New ReportDocument
+        Dim report As ReportDocument
         Dim KitchenReport As New InternalCrystalReports
         Dim KitchenReportArabic As New InternalCrystalReportsArabic
         Dim KitchenReportTakeawayWithCustomerName As New InternalCrystalReportsWithCustomerName
@@ -286,8 +285,7 @@ Partial Public Class PrintCrystalReport
             WriteError(ex.Message, LineNo, "PrintKitchenReportFromScreenOrders", OrderNo)
         End Try
 
-        report.Close()
-        report.Dispose()
+        CloseReportDocuments(report, KitchenReport, KitchenReportArabic, KitchenReportTakeawayWithCustomerName)
         GC.Collect()
         dt.Dispose()
     End Sub
