@@ -226,18 +226,20 @@ Partial Public Class PrintCrystalReport
 
                                 ' Delivery orders print NumberOfPtintDeliveryInvoice collated
                                 ' copies; every other type prints one. Every page is sent.
-                                If dt.Rows(0)("Order_Type_No") = OrderType.Delivery Then
+                                Try
+                                    If dt.Rows(0)("Order_Type_No") = OrderType.Delivery Then
 
-                                    report.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 0, 0)
-                                Else
-                                    report.PrintToPrinter(1, True, 0, 0)
-                                End If
-
-                                ' The report is closed and disposed before the next group is
-                                ' built, so each ticket releases its report engine resources
-                                ' before another is loaded.
-                                report.Close()
-                                report.Dispose()
+                                        report.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 0, 0)
+                                    Else
+                                        report.PrintToPrinter(1, True, 0, 0)
+                                    End If
+                                Finally
+                                    ' The report is closed and disposed before the next group is
+                                    ' built, so each ticket releases its report engine resources
+                                    ' before another is loaded.
+                                    report.Close()
+                                    report.Dispose()
+                                End Try
 
                                 ' Forces a full collection once per printed ticket, so each ticket
                                 ' adds that pause to the run.
@@ -378,15 +380,17 @@ Partial Public Class PrintCrystalReport
 
                                     End Try
 
-                                    If dt.Rows(0)("Order_Type_No") = OrderType.Delivery Then
+                                    Try
+                                        If dt.Rows(0)("Order_Type_No") = OrderType.Delivery Then
 
-                                        report.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 0, 0)
-                                    Else
-                                        report.PrintToPrinter(1, True, 0, 0)
-                                    End If
-
-                                    report.Close()
-                                    report.Dispose()
+                                            report.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 0, 0)
+                                        Else
+                                            report.PrintToPrinter(1, True, 0, 0)
+                                        End If
+                                    Finally
+                                        report.Close()
+                                        report.Dispose()
+                                    End Try
 
                                     GC.Collect()
 
@@ -533,15 +537,17 @@ Partial Public Class PrintCrystalReport
 
                                 End Try
 
-                                If dt.Rows(0)("Order_Type_No") = OrderType.Delivery Then
+                                Try
+                                    If dt.Rows(0)("Order_Type_No") = OrderType.Delivery Then
 
-                                    report.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 0, 0)
-                                Else
-                                    report.PrintToPrinter(1, True, 0, 0)
-                                End If
-
-                                report.Close()
-                                report.Dispose()
+                                        report.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 0, 0)
+                                    Else
+                                        report.PrintToPrinter(1, True, 0, 0)
+                                    End If
+                                Finally
+                                    report.Close()
+                                    report.Dispose()
+                                End Try
 
                                 GC.Collect()
 
@@ -683,15 +689,17 @@ Partial Public Class PrintCrystalReport
 
                                     End Try
 
-                                    If dt.Rows(0)("Order_Type_No") = OrderType.Delivery Then
+                                    Try
+                                        If dt.Rows(0)("Order_Type_No") = OrderType.Delivery Then
 
-                                        report.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 0, 0)
-                                    Else
-                                        report.PrintToPrinter(1, True, 0, 0)
-                                    End If
-
-                                    report.Close()
-                                    report.Dispose()
+                                            report.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 0, 0)
+                                        Else
+                                            report.PrintToPrinter(1, True, 0, 0)
+                                        End If
+                                    Finally
+                                        report.Close()
+                                        report.Dispose()
+                                    End Try
 
                                     GC.Collect()
 
@@ -845,15 +853,17 @@ Partial Public Class PrintCrystalReport
 
                 ' This follows the same copy rule as the split tickets: delivery prints
                 ' NumberOfPtintDeliveryInvoice copies, every other type prints one.
-                If dt.Rows(0)("Order_Type_No") = OrderType.Delivery Then
+                Try
+                    If dt.Rows(0)("Order_Type_No") = OrderType.Delivery Then
 
-                    report.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 0, 0)
-                Else
-                    report.PrintToPrinter(1, True, 0, 0)
-                End If
-
-                report.Close()
-                report.Dispose()
+                        report.PrintToPrinter(NumberOfPtintDeliveryInvoice, True, 0, 0)
+                    Else
+                        report.PrintToPrinter(1, True, 0, 0)
+                    End If
+                Finally
+                    report.Close()
+                    report.Dispose()
+                End Try
 
                 GC.Collect()
 
