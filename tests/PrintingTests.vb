@@ -82,6 +82,22 @@ Public Class ReportPrintingTests
         Assert.Contains("Pages: 0-0", File.ReadAllText(Directory.GetFiles(spool).Single()))
     End Sub
 
+    ' The total-sales-by-payment-type report shows how many delivery orders there were, not their value.
+    <Fact>
+    Public Sub SalesByPaymentTypeReportCountsTheDeliveryOrders()
+        fx.Scalar("INSERT INTO DriverDispatch (ID, D_Date, NetTotal, CompID, BranchID) VALUES (9401, '2001-03-04', 40, 1, 1)")
+        Dim day = New Date(2001, 3, 4).ToShortDateString
+        Dim spool = NewSpool()
+        fx.InFolder(Sub() PrintCrystalReport.FillTheCrystal_TotalSalesByPaymentsType(day, day, -1, -1, ":", ":", 0, 40, 0, False, False, True, 0, "", 0, 0, 0, 0, 0, -1))
+        Assert.Contains("  CountOfDileveryOrder = 1" & vbLf, File.ReadAllText(Directory.GetFiles(spool).Single()).Replace(vbCrLf, vbLf))
+    End Sub
+
+    ' The detailed sales-by-payment-type report of a day whose start and end times were left empty (":") is built.
+    <Fact>
+    Public Sub SalesByPaymentTypeReportWithoutTimesIsBuilt()
+        fx.InFolder(Sub() Assert.NotNull(PrintCrystalReport.FillTheCrystal_TotalSalesByPaymentsTypeDetail(Date.Today.ToShortDateString, Date.Today.ToShortDateString, -1, -1, ":", ":", 0, 0, 0, False, False, True, 0, "", 0, 0, 0, 0, 0, -1)))
+    End Sub
+
     ' Above the daily limit (setting 199) the order receipt takes its number from the counter file.
     ' A stored count already above the limit, as after the limit was lowered, starts again at 1.
     <Fact>
