@@ -620,9 +620,9 @@ Partial Public Class PrintCrystalReport
 
 
                                 ' Adjacency rule as for category printers, but comparing
-                                ' Secondary_Printer. The previous row may have taken the other
-                                ' path.
-                                If Not Sub_Cat_Inf.Rows(i)("Secondary_Printer").ToString = Sub_Cat_Inf.Rows(i - 1)("Secondary_Printer").ToString Then
+                                ' Secondary_Printer, unless the previous row went through its
+                                ' category printer.
+                                If Not Sub_Cat_Inf.Rows(i - 1)("Sub_Cat_Printer").ToString = "" OrElse Not Sub_Cat_Inf.Rows(i)("Secondary_Printer").ToString = Sub_Cat_Inf.Rows(i - 1)("Secondary_Printer").ToString Then
 
 
                                     Get_LastInvoiceInformation(nOrderNum, tblInoice, PosNo, "", Sub_Cat_Inf.Rows(i)("Secondary_Printer").ToString, -1, 0, r_CompID, r_BranchID)
