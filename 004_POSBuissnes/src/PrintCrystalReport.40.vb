@@ -530,11 +530,10 @@ Partial Public Class PrintCrystalReport
                                 dt.Dispose()
                             End If
                         Else
-                            ' This compares with the previous row's secondary printer. A previous
-                            ' row routed by sub-category printer may carry a blank or different
-                            ' secondary value, so the current row then prints. Only consecutive
+                            ' This compares with the previous row's secondary printer, unless
+                            ' that row was routed by its sub-category printer. Only consecutive
                             ' equal secondary printers are merged.
-                            If SubCategorytable.Rows(i)("Secondary_Printer").ToString <> SubCategorytable.Rows(i - 1)("Secondary_Printer").ToString Then
+                            If SubCategorytable.Rows(i - 1)("Sub_Cat_Printer").ToString <> "" OrElse SubCategorytable.Rows(i)("Secondary_Printer").ToString <> SubCategorytable.Rows(i - 1)("Secondary_Printer").ToString Then
                                 ' This fetch is filtered by the secondary printer only, the same
                                 ' as for the first secondary row.
                                 PrintCrystalReportDataAcces.Get_LastInvoiceInformation(InvoiceNumber, dt, PosNo, "", SubCategorytable.Rows(i)("Secondary_Printer").ToString, -1, 0, r_CompID, r_BranchID)
