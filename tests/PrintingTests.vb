@@ -60,6 +60,27 @@ Public Class ReportPrintingTests
         Assert.Contains("Falafel", receipt)
     End Sub
 
+    ' With the order split by printer, a group that has only a secondary printer gets its ticket there,
+    ' named after that printer, also when the group before it printed on its own category printer.
+    <Fact>
+    Public Sub SplitOrderPrintsTheSecondaryPrinterTicketAfterACategoryPrinterGroup()
+        fx.Scalar("INSERT INTO SubCategories (Sub_Cat_ID, Sub_Cat_ADesc, Sub_Cat_EDesc, Sub_Cat_Printer, Secondary_Printer, CompID, BranchID) VALUES (90, N'Grill', N'Grill', N'Bar', N'Pass', 1, 1)")
+        fx.Scalar("INSERT INTO SubCategories (Sub_Cat_ID, Sub_Cat_ADesc, Sub_Cat_EDesc, Sub_Cat_Printer, Secondary_Printer, CompID, BranchID) VALUES (91, N'Tea', N'Tea', N'', N'Pass', 1, 1)")
+        fx.Scalar("INSERT INTO MasterInvoice (Invoice_No, Sell_Date, Sell_Time, Cashier_No, point_No, Branch_No, Company_No, Customer_No, Order_Type_No, Paid_Value, payment_type_No, CompID, BranchID) VALUES (79, CONVERT(Date, SYSDATETIME()), SYSDATETIME(), 1, 1, 1, 1, 1, 1, 9, 1, 1, 1)")
+        fx.Scalar("INSERT INTO SlaveInv (Inv_No, POSNo, BranchNo, Item_Barcode, Unit_Price, Sell_Price, Qty, Ptoducts_Desc, Sub_Cat_ID, IndexRow, CompID) VALUES (79, 1, 1, N'9001', 1, 6, 1, N'Kebab', 90, 1, 1)")
+        fx.Scalar("INSERT INTO SlaveInv (Inv_No, POSNo, BranchNo, Item_Barcode, Unit_Price, Sell_Price, Qty, Ptoducts_Desc, Sub_Cat_ID, IndexRow, CompID) VALUES (79, 1, 1, N'9101', 1, 3, 1, N'Mint Tea', 91, 2, 1)")
+        Dim split = GetType(PrintCrystalReport).Assembly.GetType("POSBuissnes.SharedModule").GetProperty("SplitCustomerOrder")
+        Dim was = split.GetValue(Nothing), spool = NewSpool()
+        split.SetValue(Nothing, True)
+        Try
+            fx.InFolder(Sub() PrintCrystalReport.PrintTheLastInvoice(-1, 1, 79))
+        Finally
+            split.SetValue(Nothing, was)
+        End Try
+        Dim tickets = Directory.GetFiles(spool).Select(Function(f) File.ReadAllText(f).Replace(vbCrLf, vbLf)).ToList()
+        Assert.Contains(tickets, Function(t) t.Contains("Mint Tea") AndAlso t.Contains("  PrinterName = Pass" & vbLf))
+    End Sub
+
     ' An invoice number with no rows prints nothing and does not throw.
     <Fact>
     Public Sub InvoiceOfAnUnknownNumberPrintsNothing()
