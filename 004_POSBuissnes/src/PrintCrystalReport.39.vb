@@ -439,10 +439,10 @@ Partial Public Class PrintCrystalReport
 
             End Try
             rptDocument.PrintToPrinter(1, True, 0, 0)
-            rptDocument.Close()
-            rptDocument.Dispose()
-            GC.Collect()
-            dtInnotone.Dispose()
         End If
+        rptDocument.Close()
+        rptDocument.Dispose()
+        GC.Collect()
+        dtInnotone.Dispose()
     End Sub
 End Class
