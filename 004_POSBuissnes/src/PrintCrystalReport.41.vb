@@ -47,15 +47,18 @@ Partial Public Class PrintCrystalReport
                 ' Backslashes and single quotes are escaped so the configured name stays inside
                 ' the WQL LIKE string. The % on both sides matches the name anywhere, so "HP"
                 ' finds "\\srv\HP LaserJet".
-                Dim query As New ManagementObjectSearcher(
+                Using query As New ManagementObjectSearcher(
             "Select * from Win32_Printer where name like '%" & Replace(Replace(SharedModule.PrinterNameOfReportInSalesReportPage, "\", "\\"), "'", "\'") & "%'")
-                Dim searchedPrinters As ManagementObjectCollection = query.Get()
+                Using searchedPrinters As ManagementObjectCollection = query.Get()
 
                 ' Every match is assigned in turn, so the last printer WMI returns wins. With no
                 ' match, the report keeps its default printer. Any WMI error is ignored.
                 For Each printer As ManagementObject In searchedPrinters
                     Report.PrintOptions.PrinterName = printer("name")
+                    printer.Dispose()
                 Next printer
+                End Using
+                End Using
             Catch ex1 As Exception
             End Try
         End Try
@@ -321,9 +324,12 @@ Partial Public Class PrintCrystalReport
         End Try
 
         ' As above, prints one collated copy of every page.
-        Report.PrintToPrinter(1, True, 0, 0)
-        Report.Close()
-        Report.Dispose()
+        Try
+            Report.PrintToPrinter(1, True, 0, 0)
+        Finally
+            Report.Close()
+            Report.Dispose()
+        End Try
 
         dt.Dispose()
 
