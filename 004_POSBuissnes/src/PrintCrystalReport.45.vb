@@ -418,12 +418,12 @@ Partial Public Class PrintCrystalReport
                             Dim crystalReport As ReportDocument = New ReportDocument()
                             If (nR_ID = -1) Then
                                 If (PrintHoldLanguage = 1) Then
-                                    crystalReport.Load("Rpt\HoldCrystalReports.rpt", OpenReportMethod.OpenReportByDefault)
+                                    crystalReport.Load("Rpt\AutoRepair\HoldCrystalReports.rpt", OpenReportMethod.OpenReportByDefault)
                                 Else
-                                    crystalReport.Load("Rpt\HoldCrystalReportsArabic.rpt", OpenReportMethod.OpenReportByDefault)
+                                    crystalReport.Load("Rpt\AutoRepair\HoldCrystalReportsArabic.rpt", OpenReportMethod.OpenReportByDefault)
                                 End If
                             Else
-                                crystalReport.Load("Rpt\HoldCrystalReportsWithCustomerName.rpt", OpenReportMethod.OpenReportByDefault)
+                                crystalReport.Load("Rpt\AutoRepair\HoldCrystalReportsWithCustomerName.rpt", OpenReportMethod.OpenReportByDefault)
                             End If
                             Try
                                 crystalReport.VerifyDatabase()
