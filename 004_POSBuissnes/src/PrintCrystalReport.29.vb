@@ -576,12 +576,9 @@ Partial Public Class PrintCrystalReport
                         If dtGet_ItemOfHoldOrderAddByPrinterName.Rows.Count > 0 Then
                             Dim r1 As Integer = 0
                             Dim report_Slave2 As New ReportDocument
-                            ' Per-printer added-item tickets use the HoldCrystalReports templates,
-                            ' while every other path uses the AutoHold ones. The field names
-                            ' passed below must exist in both sets.
-                            Dim ObjpocReportEnglish_Slave2 As New HoldCrystalReports
-                            Dim ObjpocReportEnglish_CustomerName_Slave2 As New HoldCrystalReportsWithCustomerName
-                            Dim ObjpocReportArabic_Slave2 As New HoldCrystalReportsArabic
+                            Dim ObjpocReportEnglish_Slave2 As New AutoHoldCrystalReports
+                            Dim ObjpocReportEnglish_CustomerName_Slave2 As New AutoHoldCrystalReportsWithCustomerName
+                            Dim ObjpocReportArabic_Slave2 As New AutoHoldCrystalReportsArabic
 
                             If nR_ID = -1 Then
                                 If PrintHoldLanguage = 1 Then
