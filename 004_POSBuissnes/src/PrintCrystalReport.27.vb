@@ -191,10 +191,10 @@ Partial Public Class PrintCrystalReport
                 avg = Product.AvaragP(dt.Tables(0).Rows(i)("StoreNo"), dt.Tables(0).Rows(i)("P_ID"))
             End If
 
-            If avg.Tables(0).Rows.Count > 0 Then
+            If avg.Tables(0).Rows.Count > 0 AndAlso Not IsDBNull(avg.Tables(0).Rows(0)("SQty")) AndAlso CDec(avg.Tables(0).Rows(0)("SQty")) <> 0 Then
                 ' The average cost is SCQTY divided by SQty, formatted to three decimals; for
-                ' example, 150 / 40 gives "3.750". Rows with no average data keep their existing
-                ' avgNew value.
+                ' example, 150 / 40 gives "3.750". Rows with no average data, or a zero or null
+                ' SQty, keep their existing avgNew value.
                 dt.Tables(0).Rows(i)("avgNew") = Format(avg.Tables(0).Rows(0)("SCQTY") / avg.Tables(0).Rows(0)("SQty"), "0.000")
             End If
 
@@ -251,7 +251,7 @@ Partial Public Class PrintCrystalReport
                 avg = Product.AvaragP(dt.Tables(0).Rows(i)("StoreNo"), dt.Tables(0).Rows(i)("P_ID"))
             End If
 
-            If avg.Tables(0).Rows.Count > 0 Then
+            If avg.Tables(0).Rows.Count > 0 AndAlso Not IsDBNull(avg.Tables(0).Rows(0)("SQty")) AndAlso CDec(avg.Tables(0).Rows(0)("SQty")) <> 0 Then
                 dt.Tables(0).Rows(i)("avgNew") = Format(avg.Tables(0).Rows(0)("SCQTY") / avg.Tables(0).Rows(0)("SQty"), "0.000")
             End If
 
