@@ -557,10 +557,9 @@ Partial Public Class PrintCrystalReport
 
                         Else
 
-                            ' The same adjacent-row rule as above, keyed on Secondary_Printer. A
-                            ' previous row routed by Sub_Cat_Printer has an empty
-                            ' Secondary_Printer, so this row counts as a new group.
-                            If SubCategoryDT.Rows(t)("Secondary_Printer").ToString <> SubCategoryDT.Rows(t - 1)("Secondary_Printer").ToString Then
+                            ' The same adjacent-row rule as above, keyed on Secondary_Printer,
+                            ' unless the previous row went through its category printer.
+                            If SubCategoryDT.Rows(t - 1)("Sub_Cat_Printer").ToString <> "" OrElse SubCategoryDT.Rows(t)("Secondary_Printer").ToString <> SubCategoryDT.Rows(t - 1)("Secondary_Printer").ToString Then
 
                                 PrintCrystalReportDataAcces.Get_LastInvoiceInformation(InvoiceNumber, dt, PosNo,
                                                                                   "", SubCategoryDT.Rows(t)("Secondary_Printer").ToString(), -1, 0, r_CompID, r_BranchID)
