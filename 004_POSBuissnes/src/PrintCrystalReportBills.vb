@@ -342,9 +342,9 @@ Partial Public Class PrintCrystalReport
         End If
 
         Finally
-        CloseReportDocuments(rd, blankRd, DetailsOfInvoiceAr, DetailsOfInvoiceNUAr, DetailsOfInvoiceAr4, DetailsOfInvoiceNUAr4)
-        GC.Collect()
-        dtinvoice.Dispose()
+            CloseReportDocuments(rd, blankRd, DetailsOfInvoiceAr, DetailsOfInvoiceNUAr, DetailsOfInvoiceAr4, DetailsOfInvoiceNUAr4)
+            GC.Collect()
+            dtinvoice.Dispose()
         End Try
     End Sub
 

@@ -1613,15 +1613,15 @@ Public Class TransferInvoiceToTax
 
     Private Shared Function CreateJsonFileFromBase64String(base64String As String) As String
 
+        ' Create a dictionary to hold the data
+        Dim data As New Dictionary(Of String, String) From {
+        {"invoice", base64String}
+    }
+
+        ' Serialize the dictionary to a JSON string
+        Dim jsonString As String = JsonConvert.SerializeObject(data, Newtonsoft.Json.Formatting.Indented)
+
         Try
-            ' Create a dictionary to hold the data
-            Dim data As New Dictionary(Of String, String) From {
-            {"invoice", base64String}
-        }
-
-            ' Serialize the dictionary to a JSON string
-            Dim jsonString As String = JsonConvert.SerializeObject(data, Newtonsoft.Json.Formatting.Indented)
-
             ' Save the JSON string to a file
             Dim strFilePath As String = Directory.GetCurrentDirectory() & "\TaxFilesFolder\output.json"
             ' output.json is overwritten on every call. TaxFilesFolder must already exist. It is
@@ -1629,13 +1629,12 @@ Public Class TransferInvoiceToTax
             ' a Preparing method.
             File.WriteAllText(strFilePath, jsonString)
 
-            ' Not reached when the write fails; the Catch then returns the same JSON text.
-            Return jsonString
-
         Catch ex As Exception
             Debug.Print("Create JsonFile From Base64String :  " & ex.Message)
-            Return JsonConvert.SerializeObject(New Dictionary(Of String, String) From {{"invoice", base64String}}, Newtonsoft.Json.Formatting.Indented)
         End Try
+
+        ' The JSON text is returned also when the write fails.
+        Return jsonString
 
     End Function
 

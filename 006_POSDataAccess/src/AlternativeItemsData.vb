@@ -58,8 +58,6 @@ Public Class AlternativeItemsData
             cmd.Parameters.Add("@ItemBarcode", SqlDbType.NVarChar, 50)
             cmd.Parameters("@ItemBarcode").Value = ItemBarcode
 
-            cmd.Parameters.Add("@return_value", SqlDbType.Int)
-            cmd.Parameters("@return_value").Direction = ParameterDirection.ReturnValue
             ' End is called straight on the Begin result, so this blocks until the delete
             ' finishes.
             i = cmd.EndExecuteNonQuery(cmd.BeginExecuteNonQuery())

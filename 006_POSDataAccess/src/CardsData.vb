@@ -106,10 +106,7 @@ Public Class CardsData
             ' The Notes column always receives this fixed label for TSYS rows.
             Command.Parameters.AddWithValue("@Notes", "CreditDebit/TSYS")
             Command.Parameters.AddWithValue("@IsActive", IsActive)
-            ' This is a ReturnValue parameter, so the initial value is ignored. The result is taken
-            ' from the row count that ExecuteNonQuery returns.
-            Command.Parameters.AddWithValue("ReturnValue", ReturnValue)
-            Command.Parameters("ReturnValue").Direction = ParameterDirection.ReturnValue
+            ' The result is the row count that ExecuteNonQuery returns.
             Connection.Open()
             ReturnValue = Command.ExecuteNonQuery()
             If Connection.State = ConnectionState.Open Then Connection.Close()
@@ -171,8 +168,6 @@ Public Class CardsData
             ' This name matches the @hk_RequireCVV2 placeholder in the SQL text.
             Command.Parameters.AddWithValue("@hk_RequireCVV2", chk_RequireCVV2)
             Command.Parameters.AddWithValue("@IsActive", IsActive)
-            Command.Parameters.AddWithValue("ReturnValue", ReturnValue)
-            Command.Parameters("ReturnValue").Direction = ParameterDirection.ReturnValue
             Connection.Open()
             ReturnValue = Command.ExecuteNonQuery()
             If Connection.State = ConnectionState.Open Then Connection.Close()
@@ -235,8 +230,6 @@ Public Class CardsData
             ' The Notes column always receives this fixed provider label.
             Command.Parameters.AddWithValue("@Notes", "CreditDebit/First_Data_Nash_North")
             Command.Parameters.AddWithValue("@IsActive", IsActive)
-            Command.Parameters.AddWithValue("ReturnValue", ReturnValue)
-            Command.Parameters("ReturnValue").Direction = ParameterDirection.ReturnValue
             Connection.Open()
             ReturnValue = Command.ExecuteNonQuery()
             If Connection.State = ConnectionState.Open Then Connection.Close()
@@ -272,8 +265,6 @@ Public Class CardsData
             Command.Parameters.AddWithValue("@SupportToken", SupportToken)
             Command.Parameters.AddWithValue("@Notes", "CreditDebit/First_Data_Nash_North")
             Command.Parameters.AddWithValue("@IsActive", IsActive)
-            Command.Parameters.AddWithValue("ReturnValue", ReturnValue)
-            Command.Parameters("ReturnValue").Direction = ParameterDirection.ReturnValue
             Connection.Open()
             ReturnValue = Command.ExecuteNonQuery()
             If Connection.State = ConnectionState.Open Then Connection.Close()
@@ -330,8 +321,6 @@ Public Class CardsData
             Command.Parameters.AddWithValue("@SecretKey", SecretKey)
             Command.Parameters.AddWithValue("@IsActive", IsActive)
             Command.Parameters.AddWithValue("@CommisionValue", CommisionValue)
-            Command.Parameters.AddWithValue("ReturnValue", ReturnValue)
-            Command.Parameters("ReturnValue").Direction = ParameterDirection.ReturnValue
             Connection.Open()
             ReturnValue = Command.ExecuteNonQuery()
             If Connection.State = ConnectionState.Open Then Connection.Close()
@@ -397,8 +386,6 @@ Public Class CardsData
             ' IsActive is an Integer here, not a Boolean as in the other setup methods, so its SQL
             ' type is inferred as int.
             Command.Parameters.AddWithValue("@IsActive", IsActive)
-            Command.Parameters.AddWithValue("ReturnValue", ReturnValue)
-            Command.Parameters("ReturnValue").Direction = ParameterDirection.ReturnValue
             Connection.Open()
             ReturnValue = Command.ExecuteNonQuery()
             If Connection.State = ConnectionState.Open Then Connection.Close()

@@ -58,7 +58,7 @@ Public Class ExpenseReportData
 
         ' The upper bound applies only when MaxValue is above 0, and the lower bound only when
         ' MinValue is above 0.
-        If MaxValue <> 0 And Not MaxValue <= 0 Then
+        If MaxValue > 0 Then
             strsql = strsql & " AND (Expenses.Exp_Value <= @EndExp_Value)"
             cmd.Parameters.AddWithValue("@EndExp_Value", MaxValue)
         End If
