@@ -128,6 +128,11 @@ Partial Public Class InvoiceDataAcces
         Catch ex As Exception
 
             Saved = 0
+            tra.Rollback()
+            tra.Dispose()
+            oSqlCommand.Dispose()
+            oSqlConnection.Close()
+            oSqlConnection.Dispose()
             Throw New Exception("Save Delete master")
 
         End Try
@@ -165,6 +170,7 @@ Partial Public Class InvoiceDataAcces
                         If CBool(dtInformation.Rows(i)("EBT")) = True Then
                             dtInformation.Rows(i)("TaxV") = 0
                             dtInformation.Rows(i)("Tax") = 0
+                            Tax = 0
                         End If
                     End If
 
@@ -203,6 +209,16 @@ Partial Public Class InvoiceDataAcces
 
                                 ProductData.UpdateProductQty(dtInformation.Rows(i)("Barcode"), vOldQty, CompID, BranchID)
                             End If
+                        ElseIf dtInformation.Rows(i)("IsReplP1P2") = False Then
+                            ' A line added in this edit takes its whole quantity from stock; a P2 line takes
+                            ' none, as in a sale.
+                            ProductData.UpdateProductQty(dtInformation.Rows(i)("Barcode"), -CDbl(dtInformation.Rows(i)("Quantity")), CompID, BranchID)
+                        End If
+                    Next
+                    ' A line removed in this edit returns its old quantity to stock.
+                    For j As Integer = 0 To DtUpdate.Rows.Count - 1
+                        If dtInformation.Select("Barcode='" & DtUpdate.Rows(j)("Barcode") & "'").Length = 0 Then
+                            ProductData.UpdateProductQty(DtUpdate.Rows(j)("Barcode"), CDbl(DtUpdate.Rows(j)("Qty")), CompID, BranchID)
                         End If
                     Next
 
