@@ -145,6 +145,7 @@ Partial Public Class InvoiceDataAcces
 
         Try
 
+            If res = 0 Then Throw New Exception("Save Failed")
             For i As Integer = 0 To dtInformation.Rows.Count - 1
                 Dim SalePrice As String
                 If dtInformation.Rows(i)("IsReplP1P2") = False Then
@@ -186,6 +187,7 @@ Partial Public Class InvoiceDataAcces
             ' alternative-barcode mapping is used and IsProductBarcodObject becomes 1.
             For j As Integer = 0 To dtInformation.Rows.Count - 1
                 MatchedSubAlterativeProduct = 0
+                SubAlterativeProductsCount = 0
                 SubItemsList.Rows.Clear()
                 Dim IsProductBarcodObject As Integer = 0
                 SubItemsList = RelatedMaterialOfProductDataAcces.GetSubProductOnOpenConniction(oSqlConnection, tra, dtInformation.Rows(j)("P_ID"), Company_No, Branch_No)
@@ -206,8 +208,8 @@ Partial Public Class InvoiceDataAcces
                         For k As Integer = 0 To dtInformation.Rows.Count - 1
 
 
-                            SubItemsList = RelatedMaterialOfProductDataAcces.GetSubProductBarcod_AltratOnOpenConniction(oSqlConnection, tra, dtInformation.Rows(k)("P_ID"), Company_No, Branch_No)
-                            If SubItemsList.Rows.Count > 0 Then
+                            Dim MappedList As DataTable = RelatedMaterialOfProductDataAcces.GetSubProductBarcod_AltratOnOpenConniction(oSqlConnection, tra, dtInformation.Rows(k)("P_ID"), Company_No, Branch_No)
+                            If MappedList.Rows.Count > 0 Then
                                 MatchedSubAlterativeProduct = MatchedSubAlterativeProduct + 1
                             End If
                         Next
@@ -291,7 +293,7 @@ Partial Public Class InvoiceDataAcces
                                 ChangeQuantityDataAcces.ReducingQuantityOfProductByBarCodeAndQuantity(SubItemsList.Rows(k)("P_Barcod"), dtInformation.Rows(j)("Quantity") / SubItemsList.Rows(k)("Quntity"), oSqlConnection, tra, Store_No, _CompID, _BranchID)
 
                             Catch ex As Exception
-
+                                Throw
                             End Try
                         End If
 
@@ -375,6 +377,8 @@ Partial Public Class InvoiceDataAcces
         Catch ex As Exception
             Debug.Print(ex.Message)
             Return New DataTable
+        Finally
+            cn.Dispose()
         End Try
     End Function
 
