@@ -43,7 +43,7 @@ Partial Public Class InvoiceDataAcces
 
 
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
     ''' <summary>
@@ -353,10 +353,13 @@ Partial Public Class InvoiceDataAcces
 
         If con.State = ConnectionState.Open Then con.Close()
 
-        con.Open()
-        cmd.ExecuteNonQuery()
-        con.Close()
-        cmd.Dispose()
+        Try
+            con.Open()
+            cmd.ExecuteNonQuery()
+        Finally
+            con.Close()
+            cmd.Dispose()
+        End Try
     End Sub
     ''' <summary>
     ''' Deletes by Order_No alone, so a matching order number on any table is removed.
@@ -372,11 +375,14 @@ Partial Public Class InvoiceDataAcces
 
         If con.State = ConnectionState.Open Then con.Close()
 
-        con.Open()
-        cmd.ExecuteNonQuery()
-        con.Close()
+        Try
+            con.Open()
+            cmd.ExecuteNonQuery()
+        Finally
+            con.Close()
 
-        cmd.Dispose()
+            cmd.Dispose()
+        End Try
     End Sub
     ''' <summary>
     ''' Next order number for the table is the highest existing one plus 1, or 1 when the table has
