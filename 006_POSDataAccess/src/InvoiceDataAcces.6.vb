@@ -184,8 +184,8 @@ Partial Public Class InvoiceDataAcces
 
     ''' <summary>
     ''' Writes the reduced column set, with no customer, car, offer or branch values. Any database
-    ''' error is caught and dropped without a message, so the caller cannot tell whether the row was
-    ''' written.
+    ''' error is passed on to the caller after the connection is closed, so the caller can tell
+    ''' whether the row was written.
     ''' </summary>
     Public Sub AddNew_SlaveTable(ByVal iSell_Price, ByVal iTable_No, ByVal iItem_Barcode, _
                  ByVal iPtoducts_Desc, ByVal Sub_Cat_ID, ByVal iUnit_Price, ByVal iQty, ByVal iService_Per, _
@@ -239,7 +239,7 @@ Partial Public Class InvoiceDataAcces
             oSqlCommand.ExecuteNonQuery()
 
         Catch ex As Exception
-
+            Throw
         Finally
             oSqlConnection.Close()
         End Try
