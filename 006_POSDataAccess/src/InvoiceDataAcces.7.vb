@@ -12,7 +12,7 @@ Partial Public Class InvoiceDataAcces
 
         oSqlCommand.CommandText = SUBQUERY
         oSqlCommand.Connection = oSqlConnection
-        oSqlCommand.Parameters.AddWithValue("@isFamilyCombo", False)
+        oSqlCommand.Parameters.AddWithValue("@isFamilyCombo", isFamilyCombo)
         oSqlCommand.Parameters.AddWithValue("@QtyInHold", iQtyInHold)
         oSqlCommand.Parameters.AddWithValue("@OldHoldNumber", iOldHoldNumber)
         ' VB's And evaluates both sides. Under late binding a PhoneNo of Nothing compares equal to
@@ -48,7 +48,7 @@ Partial Public Class InvoiceDataAcces
         ' Sell_Time is the client machine's clock at the moment of insert, not the server's time.
         oSqlCommand.Parameters.AddWithValue("@Sell_Time", Date.Now)
         oSqlCommand.Parameters.AddWithValue("@Phone1", Phone1)
-        oSqlCommand.Parameters.AddWithValue("@Phone2", Phone1)
+        oSqlCommand.Parameters.AddWithValue("@Phone2", Phone2)
         oSqlCommand.Parameters.AddWithValue("@Cadress", "")
         oSqlCommand.Parameters.AddWithValue("@Dtime", Dtime)
         ' Ddate is always today's date on the client with the time part removed.
@@ -208,6 +208,7 @@ Partial Public Class InvoiceDataAcces
             SQLConn1.Open()
             oCmd.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         Finally
             SQLConn1.Close()
         End Try
@@ -262,6 +263,7 @@ Partial Public Class InvoiceDataAcces
             SQLConn1.Open()
             oCmd.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         Finally
             SQLConn1.Close()
         End Try
@@ -270,7 +272,7 @@ Partial Public Class InvoiceDataAcces
     End Sub
     ''' <summary>
     ''' This writes to TempSlaveTable without waterID and N_Set, so those columns take their
-    ''' database defaults. Errors are swallowed here as in the other shared inserts.
+    ''' database defaults. Errors are passed on to the caller here as in the other shared inserts.
     ''' </summary>
     Public Shared Sub AddNewTempSlaveTableFirstTime(ByVal iSell_Price As Object, ByVal iTable_No As Object, ByVal iItem_Barcode As Object, ByVal iPtoducts_Desc As Object, ByVal Sub_Cat_ID As Object, ByVal iUnit_Price As Object, ByVal iQty As Object, ByVal iService_Per As Object, ByVal iItem_Cost As Object, ByVal iDiscount_Per As Object, ByVal iTax_Per As Object, ByVal iserial As Object, ByVal Price_Type As Object, ByVal nProduct_ID As Object, ByVal iNumberOfPrint As Object, ByVal iOldHoldNumber As Object, ByVal iQtyInHold As Object, ByVal IndexRowHold As Object, ByVal isFamilyCombo As Object, ByVal CustomerName As Object, ByVal WithService As Object, ByVal TableOrder_No As Object)
 
@@ -313,6 +315,7 @@ Partial Public Class InvoiceDataAcces
             SQLConn1.Open()
             oCmd.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         Finally
             SQLConn1.Close()
         End Try
