@@ -58,6 +58,7 @@ Partial Public Class InvoiceDataAcces
             oSqlCommand.ExecuteNonQuery()
 
         Catch
+            Throw
         Finally
             oSqlConnection.Close()
         End Try
@@ -114,6 +115,7 @@ Partial Public Class InvoiceDataAcces
             oSqlCommand.ExecuteNonQuery()
 
         Catch
+            Throw
         Finally
             oSqlConnection.Close()
         End Try
@@ -175,6 +177,7 @@ Partial Public Class InvoiceDataAcces
             oSqlCommand.ExecuteNonQuery()
 
         Catch
+            Throw
         Finally
             oSqlConnection.Close()
         End Try
@@ -232,6 +235,7 @@ Partial Public Class InvoiceDataAcces
             oSqlCommand.ExecuteNonQuery()
 
         Catch
+            Throw
         Finally
             oSqlConnection.Close()
         End Try
@@ -291,6 +295,7 @@ and Customers.CompID=Branchs.CompID
             oSqlDataAdapter.Fill(ds)
 
         Catch
+            Throw
         End Try
         oSqlCommand.Dispose()
         oSqlDataAdapter.Dispose()
@@ -335,6 +340,7 @@ FROM MasterInvoice where Invoice_No = @OrderNo "
             oSqlDataAdapter.Fill(ds)
 
         Catch
+            Throw
         End Try
         oSqlCommand.Dispose()
         oSqlDataAdapter.Dispose()
@@ -369,6 +375,7 @@ FROM MasterInvoice where Invoice_No = @OrderNo "
             oSqlDataAdapter.Fill(ds)
 
         Catch
+            Throw
         End Try
         oSqlCommand.Dispose()
         oSqlDataAdapter.Dispose()
@@ -408,6 +415,7 @@ FROM MasterInvoice where Invoice_No = @OrderNo "
             oSqlDataAdapter.Fill(ds)
 
         Catch
+            Throw
         End Try
         oSqlCommand.Dispose()
         oSqlDataAdapter.Dispose()
