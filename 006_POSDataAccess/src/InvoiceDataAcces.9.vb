@@ -38,13 +38,13 @@ Partial Public Class InvoiceDataAcces
             oSqlDataAdapter.Fill(ds)
 
         Catch
-
+            Throw
 
         End Try
 
 
-        ' A failed query is swallowed above, so the caller receives whatever table the dataset
-        ' already holds, which has just been cleared.
+        ' A failed query is passed on to the caller above, so a table is only returned after a
+        ' successful fill.
         oSqlCommand.Dispose()
         oSqlDataAdapter.Dispose()
         Return ds.Tables(0)
@@ -69,6 +69,7 @@ Partial Public Class InvoiceDataAcces
             oSqlDataAdapter.Fill(ds)
 
         Catch
+            Throw
 
 
         End Try
@@ -269,7 +270,7 @@ Partial Public Class InvoiceDataAcces
             End If
             oDataAdapter.Fill(dt)
         Catch ex As Exception
-
+            Throw
         Finally
 
             oConnection.Close()
@@ -337,7 +338,7 @@ Partial Public Class InvoiceDataAcces
         ' This counts today's invoices for one company and branch. Exceptions are not caught here,
         ' but the connection is still closed.
         oSqlCommand.CommandText = "SELECT COUNT(Invoice_No) AS OrderNumber FROM   MasterInvoice " & vbCrLf &
-                                  "                                WHERE (Sell_Date = @StartDate) and Company_No = @CompId and BrnchID = @BranchID "
+                                  "                                WHERE (Sell_Date = @StartDate) and Company_No = @CompId and Branch_No = @BranchID "
         oSqlCommand.Connection = oSqlConnection
         oSqlCommand.Parameters.AddWithValue("@CompId", CompId)
         oSqlCommand.Parameters.AddWithValue("@BranchID", BranchID)
@@ -438,8 +439,7 @@ Partial Public Class InvoiceDataAcces
         Dim ds As New DataTable
         Dim SqlStr As String = ""
         Try
-            ' The filter is Inv_No alone. On failure the function ends without a Return and gives
-            ' Nothing.
+            ' The filter is Inv_No alone. On failure an empty table is returned.
             SqlStr = "SELECT * FROM SlaveInv WHERE Inv_No = @Inv_Id"
             SqlCommand.Connection = SqlConnection
             SqlCommand.CommandText = SqlStr
@@ -450,6 +450,7 @@ Partial Public Class InvoiceDataAcces
             Return ds
         Catch ex As Exception
             Debug.Print(ex.Message)
+            Return New DataTable
         Finally
             SqlConnection.Close()
 
