@@ -33,15 +33,14 @@ Partial Public Class InvoiceDataAcces
 #End Region
 
     ''' <summary>
-    ''' Each update method replaces this transaction with a new one and disposes it in its own
-    ''' Finally block.
+    ''' Each update method replaces this transaction with a new one and disposes it before the
+    ''' method ends.
     ''' </summary>
     Private tra As SqlTransaction
 
     ''' <summary>
     ''' Returns the highest invoice number for the company and branch. MAX over no rows gives
-    ''' DBNull, which maps to 0. An exception is swallowed and the function ends without a Return,
-    ''' so it also yields 0.
+    ''' DBNull, which maps to 0. An exception is passed on to the caller.
     ''' </summary>
     Public Shared Function GetMaxInvoiceSh(ByVal CompID As Integer, ByVal BranchID As Integer) As Integer
         Dim oSqlConnection As New SqlConnection(SharedModule.ConStr(False))
@@ -60,6 +59,7 @@ Partial Public Class InvoiceDataAcces
                 Return oSqlCommand.ExecuteScalar
             End If
         Catch
+            Throw
         Finally
             oSqlConnection.Close()
         End Try
@@ -88,6 +88,7 @@ Partial Public Class InvoiceDataAcces
                 RQty = oSqlCommand.ExecuteScalar
             End If
         Catch
+            Throw
         Finally
             oSqlConnection.Close()
         End Try
@@ -96,7 +97,7 @@ Partial Public Class InvoiceDataAcces
     End Function
     ''' <summary>
     ''' Both parameters are untyped Objects passed as they are to SP_PointsCalculation. The result
-    ''' is always 1, whether or not the procedure ran.
+    ''' is 1 when the procedure ran; an error is passed on to the caller.
     ''' </summary>
     Public Shared Function CalcPoints(Optional ByVal PointsCard = "", Optional ByVal Invoice_No = 0)
         Dim oSqlConnection As New SqlConnection(SharedModule.ConStr(False))
@@ -111,6 +112,7 @@ Partial Public Class InvoiceDataAcces
             oSqlConnection.Open()
             oSqlCommand.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         Finally
             If oSqlConnection.State = ConnectionState.Open Then oSqlConnection.Close()
         End Try
@@ -118,8 +120,8 @@ Partial Public Class InvoiceDataAcces
         Return 1
     End Function
     ''' <summary>
-    ''' Same query as GetMaxInvoiceSh with the parameters named after the columns. Errors only reach
-    ''' Debug output, and the function then yields 0.
+    ''' Same query as GetMaxInvoiceSh with the parameters named after the columns. Errors are written
+    ''' to Debug output and then passed on to the caller.
     ''' </summary>
     Public Shared Function GetMaxInvoice(ByVal CompID As Integer, ByVal BranchID As Integer) As Integer
         Dim oSqlConnection As New SqlConnection(SharedModule.ConStr(False))
@@ -141,6 +143,7 @@ Partial Public Class InvoiceDataAcces
             End If
         Catch ex As Exception
             Debug.Print(ex.Message)
+            Throw
         Finally
             oSqlConnection.Close()
         End Try
@@ -166,6 +169,7 @@ Partial Public Class InvoiceDataAcces
                 Return oSqlCommand.ExecuteScalar
             End If
         Catch
+            Throw
         Finally
             oSqlConnection.Close()
         End Try
@@ -196,18 +200,24 @@ Partial Public Class InvoiceDataAcces
             ' the affected-row count is not read.
             ID = 1
         Catch ex As Exception
+            tra.Rollback()
+            tra.Dispose()
+            oSqlCommand.Dispose()
+            oSqlConnection.Close()
+            Throw
 
         End Try
         Try
             tra.Commit()
         Catch ex As Exception
             ID = 0
-            ' Rollback runs only when Commit itself throws.
+            ' In this block, Rollback runs only when Commit itself throws.
             tra.Rollback()
         Finally
             oSqlCommand.Dispose()
             If oSqlConnection.State <> ConnectionState.Closed Then oSqlConnection.Close()
             oSqlConnection.Dispose()
+            oSqlConnection = New SqlConnection(SharedModule.ConStr(False))
             tra.Dispose()
         End Try
         Return ID
@@ -240,6 +250,7 @@ Partial Public Class InvoiceDataAcces
             oSqlCommand.Dispose()
             If oSqlConnection.State <> ConnectionState.Closed Then oSqlConnection.Close()
             oSqlConnection.Dispose()
+            oSqlConnection = New SqlConnection(SharedModule.ConStr(False))
             tra.Dispose()
         End Try
         Return ID
@@ -280,6 +291,7 @@ Partial Public Class InvoiceDataAcces
             oSqlCommand.Dispose()
             If oSqlConnection.State <> ConnectionState.Closed Then oSqlConnection.Close()
             oSqlConnection.Dispose()
+            oSqlConnection = New SqlConnection(SharedModule.ConStr(False))
             tra.Dispose()
         End Try
         Return bID
@@ -314,6 +326,7 @@ Partial Public Class InvoiceDataAcces
             oSqlCommand.Dispose()
             If oSqlConnection.State <> ConnectionState.Closed Then oSqlConnection.Close()
             oSqlConnection.Dispose()
+            oSqlConnection = New SqlConnection(SharedModule.ConStr(False))
             tra.Dispose()
         End Try
         Return bID
@@ -359,6 +372,7 @@ Partial Public Class InvoiceDataAcces
             oSqlCommand.Dispose()
             If oSqlConnection.State <> ConnectionState.Closed Then oSqlConnection.Close()
             oSqlConnection.Dispose()
+            oSqlConnection = New SqlConnection(SharedModule.ConStr(False))
             tra.Dispose()
         End Try
         Return ID
