@@ -31,6 +31,7 @@ Public Class LastValuesData
          Con.Open()
          objCommand.ExecuteNonQuery()
      Catch ex As Exception
+         Throw
      Finally
          If Con.State = ConnectionState.Open Then
              Con.Close()
@@ -40,6 +41,8 @@ Public Class LastValuesData
 
  ''' <summary>
  ''' Takes the same arguments as SetLastValues but calls SP_UpdateLastValues.
+ ''' A failure is dropped: the product screen calls this after its save has succeeded, only to
+ ''' keep the chosen store, category, tax and unit as defaults for the next item.
  ''' </summary>
  Public Shared Function UpdateValues(ByVal StoreID As Integer, ByVal MainCatID As Integer, ByVal SubCatID As Integer, ByVal TaxVal As Double, ByVal UnitID As Integer, ByVal CompID As Integer, ByVal BranchID As Integer)
      Dim Con As New SqlConnection(ConStr)
