@@ -30,7 +30,7 @@ Public Class MainCategoryData
          CatNoReturnValue = objCommand.Parameters("ReturnValue").Value
          Return CatNoReturnValue
      Catch ex As Exception
-
+         Throw
      Finally
          If Con.State = ConnectionState.Open Then
              Con.Close()
@@ -56,7 +56,7 @@ Public Class MainCategoryData
          Con.Open()
          objCommand.ExecuteNonQuery()
      Catch ex As Exception
-
+         Throw
      Finally
          If Con.State = ConnectionState.Open Then
              Con.Close()
@@ -76,7 +76,7 @@ Public Class MainCategoryData
          Con.Open()
          objCommand.ExecuteNonQuery()
      Catch ex As Exception
-
+         Throw
      Finally
          If Con.State = ConnectionState.Open Then
              Con.Close()
@@ -203,7 +203,7 @@ Public Class MainCategoryData
          MaxID = objCommand.Parameters("@CatID").Value
          Return MaxID
      Catch ex As Exception
-
+         Throw
      Finally
          If Con.State = ConnectionState.Open Then
              Con.Close()
@@ -268,8 +268,8 @@ Public Class MainCategoryData
 ", Secondary_Printer, IsVisibleInPurchases,CompID,BranchID)   " & _
 " values((select MAX(Sub_Cat_ID)+1 from SubCategories)" & _
 " ,'ImportItems' ," & _
-"'ImportItems',  (select MAX(Cat_ID) from MainCategories),(select MAX(Cat_ID) " & _
-"from MainCategories),1,0,NULL,NULL,0,@BranchID,@CompID) " & _
+"'ImportItems',  (select MAX(Cat_ID) from MainCategories where Cat_ADesc like 'ImportItems'),(select MAX(Cat_ID) " & _
+"from MainCategories where Cat_ADesc like 'ImportItems'),1,0,NULL,NULL,0,@BranchID,@CompID) " & _
 " Select MainCategories.Cat_ID As MaxMainCat, SubCategories.Sub_Cat_ID As MaxSubCat " & _
 "  " & _
 " From dbo.MainCategories INNER Join SubCategories On MainCategories.Cat_ID = " & _
@@ -281,7 +281,7 @@ Public Class MainCategoryData
          objDataAdpter.Fill(objTable)
          Return objTable
      Catch ex As Exception
-
+         Throw
      Finally
          If Con.State = ConnectionState.Open Then
              Con.Close()
@@ -324,7 +324,7 @@ Public Class MainCategoryData
          objDataAdpter.Fill(objTable)
          Return objTable
      Catch ex As Exception
-
+         Throw
      Finally
          If Con.State = ConnectionState.Open Then
              Con.Close()
