@@ -7,9 +7,9 @@ Public Class MasterStaffMealsDataAccess
     Public Shared Function GetMaxMaster_No() As Integer
         Dim GetMaxID As Integer
         Dim Com As New SqlClient.SqlCommand
-        ' Reads MasterWastedAndSample, not MasterStaffMeals.
+        ' Reads MasterStaffMeals, the table that holds these receipts.
         Com.CommandText = "SELECT     MAX(Master_No) AS MaxMaster_No " & _
-                                 "FROM         MasterWastedAndSample"
+                                 "FROM         MasterStaffMeals"
         Dim Con As New SqlClient.SqlConnection(ConStr)
         Com.Connection = Con
         Try
@@ -22,6 +22,7 @@ Public Class MasterStaffMealsDataAccess
                 GetMaxID = Com.ExecuteScalar()
             End If
         Catch ex As Exception
+            Throw
         Finally
             ' Close on a connection that never opened is allowed, so this runs even when Open
             ' failed.
@@ -105,6 +106,7 @@ Public Shared Sub AddNew_SlaveStaffMeals(ByVal iInv_No, ByVal iItem_Barcode, ByV
         objCon.Open()
         objComm.ExecuteNonQuery()
     Catch ex As Exception
+        Throw
     Finally
         objCon.Close()
     End Try
@@ -134,6 +136,7 @@ Public Shared Function GetMaxMaster_NoForMS(ByVal UserID) As Integer
             GetMaxID = Com.ExecuteScalar()
         End If
     Catch ex As Exception
+        Throw
     Finally
         Con.Close()
     End Try
