@@ -7,7 +7,7 @@ Imports System.Data.SqlClient
 Public Class MasterWastedAndSampleDataAccess
     ''' <summary>
     ''' MAX over an empty table yields NULL, which is returned as 0. A failed open or query is
-    ''' swallowed by the empty Catch and also returns 0, the function's default value.
+    ''' rethrown to the caller after the connection is closed.
     ''' </summary>
     Public Shared Function GetMaxMaster_No() As Integer
         ' Set a variable equal to the greatest record in the table.
@@ -26,6 +26,7 @@ Public Class MasterWastedAndSampleDataAccess
             End If
 
         Catch
+            Throw
         Finally
             MyConnection.Close()
         End Try
@@ -113,7 +114,7 @@ Public Class MasterWastedAndSampleDataAccess
     ''' <summary>
     ''' Numbering is kept per MasterWS_Type. If type 1 holds Master_No 5 and type 2 holds 9, this
     ''' returns 5 for type 1, while GetMaxMaster_No returns 9. It returns 0 when the type has no
-    ''' rows or the query fails.
+    ''' rows; a failed query is rethrown to the caller.
     ''' </summary>
     Public Shared Function GetMaxMaster_NoForWS(ByVal nTypeOfWS) As Integer
         ' Set a variable equal to the greatest record in the table.
@@ -135,6 +136,7 @@ Public Class MasterWastedAndSampleDataAccess
             End If
 
         Catch
+            Throw
         Finally
             MyConnection.Close()
         End Try
