@@ -5,8 +5,8 @@ Imports System.Data.SqlClient
 Public Class MaterialBalanceSettings
 
     ''' <summary>
-    ''' Any exception is caught and dropped, and no value is ever assigned. The call therefore
-    ''' returns Nothing whether or not the row was saved.
+    ''' Any exception is passed on to the caller, and no value is ever assigned. The call therefore
+    ''' returns Nothing when the row is saved.
     ''' </summary>
     Public Shared Function MaterialBalanceSettings_Insert(ByVal SettingNo As Integer, ByVal SettingName As String, ByVal MainGroup As Integer, ByVal SubGroup As Integer, ByVal KeyPrfix As String, ByVal ExportType As Integer, ByVal FilePath As String, ByVal Waight As Double, ByVal Price As Double, ByVal PCharCount As String)
         Dim con As New SqlClient.SqlConnection(ConStr)
@@ -28,6 +28,7 @@ Public Class MaterialBalanceSettings
             con.Open()
             cmd.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         Finally
             ' If Open failed, the connection is already closed, so Close is only called on an open
             ' connection.
@@ -37,7 +38,7 @@ Public Class MaterialBalanceSettings
         End Try
     End Function
     ''' <summary>
-    ''' Sends the same ten parameters as Insert, and errors are dropped the same way.
+    ''' Sends the same ten parameters as Insert, and errors are passed on the same way.
     ''' </summary>
     Public Shared Function MaterialBalanceSettings_Update(ByVal SettingNo As Integer, ByVal SettingName As String, ByVal MainGroup As Integer, ByVal SubGroup As Integer, ByVal KeyPrfix As String, ByVal ExportType As Integer, ByVal FilePath As String, ByVal Waight As Double, ByVal Price As Double, ByVal PCharCount As String)
         Dim con As New SqlClient.SqlConnection(ConStr)
@@ -59,6 +60,7 @@ Public Class MaterialBalanceSettings
             con.Open()
             cmd.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         Finally
             If con.State = ConnectionState.Open Then
                 con.Close()
@@ -105,6 +107,7 @@ Public Class MaterialBalanceSettings
             con.Open()
             cmd.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         Finally
             If con.State = ConnectionState.Open Then
                 con.Close()
