@@ -36,12 +36,13 @@ Public Class Offer
         Dim ReturnValue As Integer
         dbcommand.Parameters.AddWithValue("ReturnValue", ReturnValue)
         dbcommand.Parameters("ReturnValue").Direction = ParameterDirection.ReturnValue
-        ' Any exception is swallowed, and ReturnValue keeps its initial 0.
+        ' Any exception returns 1, which the caller takes as a failed save.
         Try
             dbconnection.Open()
             dbcommand.ExecuteNonQuery()
             ReturnValue = dbcommand.Parameters("ReturnValue").Value
         Catch ex As Exception
+            ReturnValue = 1
         Finally
             If dbconnection.State = ConnectionState.Open Then dbconnection.Close()
         End Try
@@ -83,6 +84,7 @@ Public Class Offer
             dbcommand.ExecuteNonQuery()
             ReturnValue = dbcommand.Parameters("ReturnValue").Value
         Catch ex As Exception
+            Throw
         Finally
             If dbconnection.State = ConnectionState.Open Then dbconnection.Close()
         End Try
@@ -134,10 +136,10 @@ Public Class Offer
         dbcommand.Parameters.AddWithValue("@BranchID", BranchID)
         Try
             dbconnection.Open()
-            ' A failed delete is swallowed, and the function ends with no value and no error.
+            ' A failed delete is passed on to the caller as an exception.
             dbcommand.ExecuteNonQuery()
         Catch ex As Exception
-            Exit Function
+            Throw
         Finally
             If dbconnection.State = ConnectionState.Open Then dbconnection.Close()
         End Try
@@ -150,8 +152,8 @@ Public Class Offer
         Dim Offer_ID As Integer
         dbcommand.Connection = dbconnection
         ' MAX returns the highest existing number, not the next one: offers 1, 2 and 5 give 5.
-        ' With no offers MAX is NULL, and assigning DBNull to the Integer throws. That and any
-        ' other failure reach Exit Function, so the function returns 0.
+        ' With no offers MAX is NULL, and the function returns 0. Any other failure reaches the
+        ' caller as an exception.
         dbcommand.CommandText = "Select @Offer_ID = Max(Offer_Id) From Offer where (CompID  = @CompID ) and (BranchID  = @BranchID ) "
         dbcommand.Parameters.AddWithValue("@Offer_ID", Offer_ID)
         dbcommand.Parameters.AddWithValue("@CompID", CompID)
@@ -162,11 +164,11 @@ Public Class Offer
             dbconnection.Open()
             ' The result set is ignored; the value arrives through the output parameter.
             dbcommand.ExecuteScalar()
-            Offer_ID = dbcommand.Parameters("@Offer_ID").Value
+            If Not IsDBNull(dbcommand.Parameters("@Offer_ID").Value) Then Offer_ID = dbcommand.Parameters("@Offer_ID").Value
             Return (Offer_ID)
 
         Catch ex As Exception
-            Exit Function
+            Throw
         Finally
             If dbconnection.State = ConnectionState.Open Then dbconnection.Close()
         End Try
@@ -179,7 +181,7 @@ Public Class Offer
 
         dbcommand.Connection = dbconnection
         ' Counts Offer_Conditions rows that refer to this offer, so 0 means no condition uses it.
-        ' A failure also returns 0 through Exit Function.
+        ' A failure reaches the caller as an exception.
         dbcommand.CommandText = "SELECT @LastSrl = COUNT(*) FROM Offer_Conditions WHERE Offer_No = @Offer_Id and (CompID  = @CompID ) and (BranchID  = @BranchID )   "
         dbcommand.Parameters.AddWithValue("@Offer_ID", Offer_Id)
         dbcommand.Parameters.AddWithValue("@LastSrl", lngLastSrl)
@@ -196,7 +198,7 @@ Public Class Offer
             Return (lngLastSrl)
 
         Catch ex As Exception
-            Exit Function
+            Throw
         Finally
             If dbconnection.State = ConnectionState.Open Then dbconnection.Close()
         End Try
@@ -437,7 +439,6 @@ Public Class Offer
         ' The delete runs on the same transaction as the inserts below. Old detail rows are
         ' removed for good only when tra commits. If any insert fails, the rollback restores them.
         ' The detail rows are replaced as a whole, never merged.
-        Offer_DeleteNew(OfferNo, Con, tra, CompID, BranchID)
         dbcommand.CommandText = " INSERT INTO OffersDetails (OfferNo,SrNo, ActiveOfferPrice, ChoseItems, ItemNo, OfferQty, OfferPrice,CompID,BranchID) VALUES (@OfferNo,@SrNo, @ActiveOfferPrice, @ChoseItems, @ItemNo, @OfferQty, @OfferPrice, @CompID, @BranchID) "
 
         Dim lngRecordNo As Integer = 0
@@ -452,6 +453,7 @@ Public Class Offer
         dbcommand.Parameters.AddWithValue("@CompID", CompID)
         dbcommand.Parameters.AddWithValue("@BranchID", BranchID)
         Try
+            Offer_DeleteNew(OfferNo, Con, tra, CompID, BranchID)
             If dtTableInformation.Rows.Count > 0 Then
                 For iRow As Integer = 0 To dtTableInformation.Rows.Count - 1
 
