@@ -9,8 +9,8 @@ Public Class OfferDetailsData
 #Region "Offers_Conditions"
 
     ''' <summary>
-    ''' Inserts one Offer_Conditions row. Any exception is swallowed and the function then returns
-    ''' Nothing. Finally closes the connection whether or not the insert succeeded.
+    ''' Inserts one Offer_Conditions row. Any exception returns 1, which the caller takes as a
+    ''' failed save. Finally closes the connection whether or not the insert succeeded.
     ''' </summary>
     Function Offer_Insert_Conditions(Offer_No As Integer, Condition_No As Integer, Condition_Descreption As String, required As Integer, Condition_Order As Integer, CompID As Integer, BranchID As Integer)
         Dim SqlConnection1 As New SqlConnection(ConStr)
@@ -34,6 +34,7 @@ Public Class OfferDetailsData
             ReturnValue = cmd.Parameters("ReturnValue").Value
             Return ReturnValue
         Catch ex As Exception
+            Return 1
         Finally
             If SqlConnection1.State = ConnectionState.Open Then SqlConnection1.Close()
         End Try
@@ -248,7 +249,7 @@ WHERE     (Offer_No = @Offer_No) and CompID =@CompID and BranchID=@BranchID "
         Dim ReturnValue As Integer
         cmd.Connection = SqlConnection1
         cmd.CommandText = " UPDATE Offer_Condition_Items  SET              Offer_No = @Offer_No, P_Barcode = @P_Barcode, Qty = @Qty, Price = @Price, Offer_Qty_Mode = @Offer_Qty_Mode, AllowShowAllProducts = @AllowShowAllProducts
-WHERE     (Offer_No = @Offer_No) and CompID =@CompID and BranchID=@BranchID "
+WHERE     (Offer_No = @Offer_No) and (Condition_No = @Condition_No) and CompID =@CompID and BranchID=@BranchID "
         cmd.Parameters.AddWithValue("@Offer_No", Offer_No)
         cmd.Parameters.AddWithValue("@Condition_No", Condition_No)
         cmd.Parameters.AddWithValue("@P_Barcode", P_Barcode)
@@ -344,9 +345,9 @@ CustomerChoose, SameItemDiscount,CompID,BranchID )  VALUES     (@Offer_No,(SELEC
         Else
             cmd.Parameters.AddWithValue("@P_Barcode_Gift", P_Barcode_Gift)
         End If
-        ' A zero quantity, gift price, total offer price or discount percentage is never stored.
+        ' A zero quantity or total offer price is never stored.
         ' It is passed as the string "1", which SQL Server converts to the column type. Example:
-        ' Offer_Discount_Per 0 is saved as 1, so a stored 1 may stand for a value that was never
+        ' Qty_Gift 0 is saved as 1, so a stored 1 may stand for a value that was never
         ' set.
         If Qty_Gift = 0 Then
             cmd.Parameters.AddWithValue("@Qty_Gift", "1")
@@ -354,7 +355,7 @@ CustomerChoose, SameItemDiscount,CompID,BranchID )  VALUES     (@Offer_No,(SELEC
             cmd.Parameters.AddWithValue("@Qty_Gift", Qty_Gift)
         End If
         If Price_Gift = 0 Then
-            cmd.Parameters.AddWithValue("@Price_Gift", "1")
+            cmd.Parameters.AddWithValue("@Price_Gift", Price_Gift)
         Else
             cmd.Parameters.AddWithValue("@Price_Gift", Price_Gift)
         End If
@@ -365,7 +366,7 @@ CustomerChoose, SameItemDiscount,CompID,BranchID )  VALUES     (@Offer_No,(SELEC
             cmd.Parameters.AddWithValue("@Total_Offer_Price", Total_Offer_Price)
         End If
         If Offer_Discount_Per = 0 Then
-            cmd.Parameters.AddWithValue("@Offer_Discount_Per", "1")
+            cmd.Parameters.AddWithValue("@Offer_Discount_Per", Offer_Discount_Per)
         Else
             cmd.Parameters.AddWithValue("@Offer_Discount_Per", Offer_Discount_Per)
         End If
@@ -385,6 +386,7 @@ CustomerChoose, SameItemDiscount,CompID,BranchID )  VALUES     (@Offer_No,(SELEC
             ReturnValue = cmd.Parameters("ReturnValue").Value
             Return ReturnValue
         Catch ex As Exception
+            Return 1
         Finally
             If SqlConnection1.State = ConnectionState.Open Then SqlConnection1.Close()
         End Try
@@ -404,7 +406,7 @@ CustomerChoose, SameItemDiscount,CompID,BranchID )  VALUES     (@Offer_No,(SELEC
         cmd.Parameters.AddWithValue("@CompID", CompID)
         cmd.Parameters.AddWithValue("@BranchID", BranchID)
         cmd.Parameters.AddWithValue("@Offer_No", Offer_No)
-        ' Same substitution as the insert: Nothing or "" becomes "1", and each zero amount below
+        ' Nothing or "" becomes "1", and each zero amount below
         ' becomes 1.
         If (P_Barcode_Gift = Nothing) Then
             cmd.Parameters.AddWithValue("@P_Barcode_Gift", "1")
