@@ -32,14 +32,15 @@ Public Class OutPurchaseData
 
         Try
             cnn.Open()
-            ' Any database error is caught and ignored, so the caller gets no signal that the
-            ' insert failed.
+            ' Any database error is passed on to the caller, so a failed insert is not mistaken for
+            ' a saved one.
             InID = CMD.ExecuteScalar
         Catch ex As Exception
-
+            Throw
         Finally
             If cnn.State = ConnectionState.Open Then cnn.Close()
         End Try
+        Return InID
     End Function
     Shared Function Update(ByVal ID,
                            ByVal PurchaseNo,
@@ -72,12 +73,14 @@ Public Class OutPurchaseData
         Try
             cnn.Open()
             ' ExecuteNonQuery returns the number of affected rows, not an ID. As in Insert, errors
-            ' are swallowed.
+            ' are passed on to the caller.
             InID = CMD.ExecuteNonQuery
         Catch ex As Exception
+            Throw
         Finally
             If cnn.State = ConnectionState.Open Then cnn.Close()
         End Try
+        Return InID
     End Function
     ''' <summary>
     ''' On any exception this returns Nothing instead of an empty table, so callers must check for
