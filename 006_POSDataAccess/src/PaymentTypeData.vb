@@ -52,12 +52,13 @@ Public Class PaymentTypeData
         ' The connection must be open before ExecuteNonQuery. The adapter-based queries below skip
         ' this because Fill opens and closes the connection itself.
         SqlConnection.Open()
+        Try
+            SqlCommand.ExecuteNonQuery()
 
-        SqlCommand.ExecuteNonQuery()
-
-        count = SqlCommand.Parameters("ReturnValue").Value
-
-        SqlConnection.Close()
+            count = SqlCommand.Parameters("ReturnValue").Value
+        Finally
+            SqlConnection.Close()
+        End Try
 
         Return count
     End Function
