@@ -22,6 +22,7 @@ Public Class PointInformationsData
             AddPointInformations = i
             Exit Function
         Catch ex As Exception
+            Throw
         Finally
             If con.State = ConnectionState.Open Then
                 con.Close()
@@ -44,6 +45,7 @@ Public Class PointInformationsData
             con.Open()
             cmd.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         Finally
             If con.State = ConnectionState.Open Then
                 con.Close()
@@ -63,6 +65,7 @@ Public Class PointInformationsData
             con.Open()
             cmd.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         Finally
             If con.State = ConnectionState.Open Then
                 con.Close()
