@@ -51,7 +51,7 @@ Public Class PointOfSalesData
         Catch ex As Exception
             'If File Exists Write Log File
             If (IO.File.Exists(IO.Directory.GetCurrentDirectory() & "\LogFile.txt")) Then
-                Dim sWrite As New StreamWriter(IO.Directory.GetCurrentDirectory() & "\LogFile.txt")
+                Dim sWrite As New StreamWriter(IO.Directory.GetCurrentDirectory() & "\LogFile.txt", True)
 
                 sWrite.Write(ex.Message & "    This error created on " & CStr(DateTime.Now) & "  ")
                 sWrite.Close()
@@ -244,12 +244,11 @@ and   Point_ID <> @PointNo and BranchID = @BranchID and CompID = @CompID "
             ' No result set is needed, because the value comes back through the output parameter
             ' and not as a scalar.
             command.ExecuteScalar()
-            ' If the query fails, the Catch block returns nothing explicitly, so the function
-            ' returns the Integer default 0, which is not a valid next number.
+            ' If the query fails, the Catch block passes the error on to the caller.
             MaxNo = CInt(command.Parameters("@Point_ID").Value)
             Return MaxNo
         Catch ex As Exception
-
+            Throw
         Finally
             If connection.State = ConnectionState.Open Then
                 connection.Close()
@@ -418,7 +417,7 @@ and   Point_ID <> @PointNo and BranchID = @BranchID and CompID = @CompID "
         Using connection As New SqlConnection(ConStr)
             ' The first source is terminal 1 of the same branch, with PointNumber replaced by the
             ' new terminal number. Otherwise the rows of terminal 1 in branch 1 are copied,
-            ' keeping their source PointNumber, which the WHERE clause fixes at 1.
+            ' also with PointNumber replaced by the new terminal number.
             Dim query As String = "
             IF NOT EXISTS (SELECT 1 FROM dbo.SettingsProgram WHERE BranchID = @BranchID AND CompID = @CompID AND PointNumber = @PointNo) 
             BEGIN 
@@ -432,7 +431,7 @@ and   Point_ID <> @PointNo and BranchID = @BranchID and CompID = @CompID "
                 ELSE 
                 BEGIN 
                     INSERT INTO SettingsProgram  
-                    SELECT [PointNumber], [ID], [Description], [Status], [Password], @CompID, @BranchID 
+                    SELECT @PointNo, [ID], [Description], [Status], [Password], @CompID, @BranchID 
                     FROM dbo.SettingsProgram 
                     WHERE BranchID = 1 AND CompID = @CompID AND PointNumber = 1
                 END 
@@ -519,6 +518,8 @@ and   Point_ID <> @PointNo and BranchID = @BranchID and CompID = @CompID "
             Return True
         Catch ex As Exception
             Return False
+        Finally
+            connectionServer.Dispose()
         End Try
     End Function
 
@@ -548,6 +549,8 @@ and   Point_ID <> @PointNo and BranchID = @BranchID and CompID = @CompID "
             cmd.Dispose()
             da.Dispose()
         Catch ex As Exception
+        Finally
+            connection.Dispose()
         End Try
         Return dt
     End Function
@@ -597,6 +600,8 @@ and   Point_ID <> @PointNo and BranchID = @BranchID and CompID = @CompID "
             Return True
         Catch ex As Exception
             Return False
+        Finally
+            connectionServer.Dispose()
         End Try
     End Function
     ''' <summary>
@@ -633,7 +638,7 @@ and   Point_ID <> @PointNo and BranchID = @BranchID and CompID = @CompID "
 	                        --select 0 
 		                        insert into SettingsProgram  
 		                        select 
-		                           [PointNumber]
+		                          @PointNo as  [PointNumber]
 		                          ,[ID]
 		                          ,[Description]
 		                          ,[Status]
