@@ -263,7 +263,7 @@ Public Class PreSalesInvoiceDataAcces
                     sqlcon.Open()
                     Count = CInt(sqlCmd.ExecuteScalar())
                     If Count > 0 Then
-                        Return True
+                        Continue For
                     End If
                 End Using
 
@@ -352,24 +352,24 @@ Public Class PreSalesInvoiceDataAcces
                     Else
                         For i = 0 To dtSlaveTable.Rows.Count - 1
                             Dim rowA As DataRow = dtSlaveTable.Rows(i)
-                            Dim SeLLPrice As Decimal = If(IsDBNull(rowA("Sell_Price")), DBNull.Value, Convert.ToDecimal(rowA("Sell_Price")))
+                            Dim SeLLPrice As Object = If(IsDBNull(rowA("Sell_Price")), DBNull.Value, Convert.ToDecimal(rowA("Sell_Price")))
                             ' Inv_No comes from the line's Table_No. That is the same value
                             ' written as the header's Invoice_No, which keeps lines attached to
                             ' their header.
-                            Dim InvNo As Integer = If(IsDBNull(rowA("Table_No")), DBNull.Value, Convert.ToInt32(rowA("Table_No")))
-                            Dim ItemBarcode As String = If(IsDBNull(rowA("Item_Barcode")), DBNull.Value, rowA("Item_Barcode"))
-                            Dim UnitPrice As Decimal = If(IsDBNull(rowA("Unit_Price")), DBNull.Value, Convert.ToDecimal(rowA("Unit_Price")))
-                            Dim Qty As Decimal = If(IsDBNull(rowA("Qty")), DBNull.Value, Convert.ToDecimal(rowA("Qty")))
-                            Dim ItemCost As Decimal = If(IsDBNull(rowA("Item_Cost")), DBNull.Value, Convert.ToDecimal(rowA("Item_Cost")))
-                            Dim DiscountPer As Decimal = If(IsDBNull(rowA("Discount_Per")), DBNull.Value, Convert.ToDecimal(rowA("Discount_Per")))
-                            Dim TaxPer As Decimal = If(IsDBNull(rowA("Tax_Per")), DBNull.Value, Convert.ToDecimal(rowA("Tax_Per")))
-                            Dim sserial As Boolean = If(IsDBNull(rowA("serial")), DBNull.Value, Convert.ToBoolean(rowA("serial")))
-                            Dim SubCatID As Integer = If(IsDBNull(rowA("Sub_Cat_ID")), DBNull.Value, Convert.ToInt32(rowA("Sub_Cat_ID")))
-                            Dim ProductsDesc As String = If(IsDBNull(rowA("Ptoducts_Desc")), DBNull.Value, rowA("Ptoducts_Desc"))
-                            Dim ServicePer As Decimal = If(IsDBNull(rowA("Service_Per")), DBNull.Value, Convert.ToDecimal(rowA("Service_Per")))
-                            Dim IndexRow As Integer = If(IsDBNull(rowA("IndexRow")), DBNull.Value, Convert.ToInt32(rowA("IndexRow")))
-                            Dim OfferPrice As Decimal = If(IsDBNull(rowA("OfferPrice")), DBNull.Value, Convert.ToDecimal(rowA("OfferPrice")))
-                            Dim OfferQty As Decimal = If(IsDBNull(rowA("OfferQty")), DBNull.Value, Convert.ToDecimal(rowA("OfferQty")))
+                            Dim InvNo As Object = If(IsDBNull(rowA("Table_No")), DBNull.Value, Convert.ToInt32(rowA("Table_No")))
+                            Dim ItemBarcode As Object = If(IsDBNull(rowA("Item_Barcode")), DBNull.Value, rowA("Item_Barcode"))
+                            Dim UnitPrice As Object = If(IsDBNull(rowA("Unit_Price")), DBNull.Value, Convert.ToDecimal(rowA("Unit_Price")))
+                            Dim Qty As Object = If(IsDBNull(rowA("Qty")), DBNull.Value, Convert.ToDecimal(rowA("Qty")))
+                            Dim ItemCost As Object = If(IsDBNull(rowA("Item_Cost")), DBNull.Value, Convert.ToDecimal(rowA("Item_Cost")))
+                            Dim DiscountPer As Object = If(IsDBNull(rowA("Discount_Per")), DBNull.Value, Convert.ToDecimal(rowA("Discount_Per")))
+                            Dim TaxPer As Object = If(IsDBNull(rowA("Tax_Per")), DBNull.Value, Convert.ToDecimal(rowA("Tax_Per")))
+                            Dim sserial As Object = If(IsDBNull(rowA("serial")), DBNull.Value, Convert.ToBoolean(rowA("serial")))
+                            Dim SubCatID As Object = If(IsDBNull(rowA("Sub_Cat_ID")), DBNull.Value, Convert.ToInt32(rowA("Sub_Cat_ID")))
+                            Dim ProductsDesc As Object = If(IsDBNull(rowA("Ptoducts_Desc")), DBNull.Value, rowA("Ptoducts_Desc"))
+                            Dim ServicePer As Object = If(IsDBNull(rowA("Service_Per")), DBNull.Value, Convert.ToDecimal(rowA("Service_Per")))
+                            Dim IndexRow As Object = If(IsDBNull(rowA("IndexRow")), DBNull.Value, Convert.ToInt32(rowA("IndexRow")))
+                            Dim OfferPrice As Object = If(IsDBNull(rowA("OfferPrice")), DBNull.Value, Convert.ToDecimal(rowA("OfferPrice")))
+                            Dim OfferQty As Object = If(IsDBNull(rowA("OfferQty")), DBNull.Value, Convert.ToDecimal(rowA("OfferQty")))
 
                             Using sqlcon As New SqlConnection(ConStr(False))
                                 sqlcon.Open()
