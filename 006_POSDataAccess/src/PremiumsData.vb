@@ -33,6 +33,7 @@ Public Class PremiumsData
             i = cmd.ExecuteScalar()
             Return i
         Catch ex As Exception
+            Throw
         Finally
             If con.State = ConnectionState.Open Then
                 con.Close()
@@ -41,7 +42,7 @@ Public Class PremiumsData
     End Function
 
     ''' <summary>
-    ''' Returns the affected-row count from ExecuteNonQuery, or Nothing if the call throws.
+    ''' Returns the affected-row count from ExecuteNonQuery; an exception from the call reaches the caller.
     ''' </summary>
     Public Shared Function _MasterUpdate(ByVal ID As Integer, ByVal CustomerID As Integer, ByVal PremiumDate As Date, ByVal FirstPaid As Double, ByVal PaidValue As Double, ByVal PremiumCounts As Double, ByVal PremiumValue As Double, ByVal VoucherNo As String)
         Dim con As New SqlConnection(ConStr)
@@ -66,6 +67,7 @@ Public Class PremiumsData
             i = cmd.ExecuteNonQuery()
             Return i
         Catch ex As Exception
+            Throw
         Finally
             If con.State = ConnectionState.Open Then
                 con.Close()
@@ -74,8 +76,8 @@ Public Class PremiumsData
     End Function
 
     ''' <summary>
-    ''' Adds one instalment to plan MasterID. Returns the procedure's first scalar value, or Nothing
-    ''' on any exception.
+    ''' Adds one instalment to plan MasterID. Returns the procedure's first scalar value; any
+    ''' exception reaches the caller.
     ''' </summary>
     Public Shared Function _SlaveInsert(ByVal MasterID As Integer, ByVal PremiumDate As Date, ByVal PremiumValue As Double, ByVal Payback As Double)
         Dim con As New SqlConnection(ConStr)
@@ -95,7 +97,7 @@ Public Class PremiumsData
             i = cmd.ExecuteScalar()
             Return i
         Catch ex As Exception
-
+            Throw
         Finally
             If con.State = ConnectionState.Open Then
                 con.Close()
@@ -122,7 +124,7 @@ Public Class PremiumsData
             i = cmd.ExecuteNonQuery()
             Return i
         Catch ex As Exception
-
+            Throw
         Finally
             If con.State = ConnectionState.Open Then
                 con.Close()
@@ -147,7 +149,7 @@ Public Class PremiumsData
             i = cmd.ExecuteNonQuery()
             Return i
         Catch ex As Exception
-
+            Throw
         Finally
             If con.State = ConnectionState.Open Then
                 con.Close()
@@ -213,7 +215,7 @@ Public Class PremiumsData
             da.Fill(dt)
             Return dt
         Catch ex As Exception
-
+            Throw
         End Try
     End Function
 
@@ -233,7 +235,7 @@ Public Class PremiumsData
             da.Fill(dt)
             Return dt
         Catch ex As Exception
-
+            Throw
         End Try
     End Function
     Public Shared Function _GetTotalValue(ByVal CustomerNo) As DataTable
