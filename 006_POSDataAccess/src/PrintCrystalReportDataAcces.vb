@@ -105,8 +105,8 @@ and Company_No=@CompID and Branch_No=@BranchID "
     End Function
     Public Shared Function GetMaxProformaInvoice(CompID As Object, BranchID As Object) As Integer
 
-        ' Any failure is swallowed and the function falls through to 0, the same value as a
-        ' terminal with no pro-forma invoices.
+        ' Any failure is passed to the caller; only a terminal with no pro-forma invoices
+        ' gives 0.
         Try
 
             Dim cmd As New SqlClient.SqlCommand
@@ -128,7 +128,7 @@ WHERE point_No = @POSNo and Company_No =@CompID and Branch_No =@BranchID "
                 con.Close()
             End Try
         Catch ex As Exception
-
+            Throw
         End Try
     End Function
 
@@ -451,14 +451,18 @@ AND MasterReturnsProduct.Company_No = @CompID And MasterReturnsProduct.Branch_No
         Dim MasterNo As Integer
         cmd.Parameters.AddWithValue("@MasterNo", MasterNo)
         cmd.Parameters("@MasterNo").Direction = ParameterDirection.Output
-        ' Any exception, including converting the output value to Integer, is swallowed, and the
-        ' function then returns 0.
+        ' When no return references the invoice the output is NULL and the function returns 0;
+        ' any other exception is passed to the caller.
         Try
             conn.Open()
             cmd.ExecuteScalar()
+            If IsDBNull(cmd.Parameters("@MasterNo").Value) Then
+                Return 0
+            End If
             MasterNo = cmd.Parameters("@MasterNo").Value
             Return MasterNo
         Catch ex As Exception
+            Throw
         Finally
             If conn.State = ConnectionState.Open Then
                 conn.Close()
