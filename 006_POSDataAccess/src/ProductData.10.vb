@@ -34,6 +34,8 @@ Partial Public Class ProductData
             ' Any exception is written only to debug output and the function returns False.
             Debug.Print(ex.Message)
             Return isValid
+        Finally
+            sqlConnection1.Dispose()
         End Try
     End Function
 End Class
