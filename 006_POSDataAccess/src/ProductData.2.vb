@@ -154,10 +154,10 @@ Partial Public Class ProductData
             da.SelectCommand = comm
             da.Fill(dt)
         Catch ex As Exception
-
+            Throw
         End Try
 
-        ' Any exception is swallowed, so an empty table means either no match or a failed query.
+        ' Exceptions propagate to the caller, so an empty table means no match.
         Return dt
     End Function
     ''' <summary>
@@ -230,7 +230,7 @@ Partial Public Class ProductData
     End Function
     ''' <summary>
     ''' The Using block disposes only the command. Conn is opened before Fill, so Fill leaves it
-    ''' open.
+    ''' open and the Finally block closes it.
     ''' </summary>
     Public Shared Function Get_ProductInformationByBarcode(ByVal P_Barcode As String, ByVal compId As Integer, ByVal branchId As Integer) As DataTable
         Dim Conn As New SqlConnection(ConStr)
@@ -250,6 +250,10 @@ Partial Public Class ProductData
             End Using
         Catch ex As Exception
             Debug.Print(ex.Message)
+        Finally
+            If Conn.State = ConnectionState.Open Then
+                Conn.Close()
+            End If
         End Try
     End Function
 
