@@ -27,12 +27,12 @@ Partial Public Class ProductData
                      and SubCategories.CompID =Products.CompID and Products.BranchID = SubCategories.BranchID  " &
                     " WHERE     (Products.P_Current_Qnty <> 0)  and Products.CompID=@CompID  And Products.BranchID=@BranchID  "
                 Else
-                    ' Mult is matched on barcode and branch only, with no StoreNo condition. Each
-                    ' MultiStoreQuantity row of a product therefore yields its own result row.
+                    ' Mult is matched on barcode, branch and StoreNo, so each product yields one
+                    ' result row for that store.
                     ' Totalprofit here still multiplies by Products.P_Current_Qnty, not by
                     ' Mult.P_Current_Qnty.
                     cmd.CommandText = " SELECT     dbo.Products.P_Barcode, dbo.Products.P_ADesc, CONVERT(DECIMAL(18, 4), dbo.Products.P_Cost * (dbo.Tax.Tax_Value / 100 + 1)) AS P_Cost, Mult.P_Current_Qnty, dbo.Products.P_ID,  CONVERT(DECIMAL(18, 3), dbo.Products.P_Price1 * (dbo.Tax.Tax_Value / 100 + 1)) AS PriceSale, dbo.Products.P_Price3 * (dbo.Tax.Tax_Value / 100 + 1) AS PriceSale2, CONVERT(DECIMAL(18, 3), (dbo.Products.P_Price1 * (dbo.Tax.Tax_Value / 100 + 1) - dbo.Products.P_Cost * (dbo.Tax.Tax_Value / 100 + 1)) * dbo.Products.P_Current_Qnty) AS Totalprofit, dbo.Tax.Tax_Value, dbo.Products.DateValidPeriod, dbo.SubCategories.Sub_Cat_ADesc Col_Sub2, dbo.SubCategories.Sub_Cat_EDesc FROM         dbo.Products INNER JOIN dbo.Tax ON dbo.Products.P_Tax = dbo.Tax.Tax_ID 
-                      INNER JOIN  dbo.MultiStoreQuantity AS Mult ON Mult.ProductNo = dbo.Products.P_Barcode  and Products.BranchID = Mult.BranchID
+                      INNER JOIN  dbo.MultiStoreQuantity AS Mult ON Mult.ProductNo = dbo.Products.P_Barcode  and Products.BranchID = Mult.BranchID and Mult.StoreNo = @StoreNo
                       INNER JOIN   dbo.SubCategories ON dbo.Products.P_SubCat_No = dbo.SubCategories.Sub_Cat_ID and SubCategories.CompID =Products.CompID 
                       and Products.BranchID = SubCategories.BranchID  and  Products.BranchID=SubCategories.BranchID and Products.CompID=SubCategories.CompID WHERE(dbo.Products.P_Current_Qnty <> 0)  and Products.CompID=@CompID  And Products.BranchID=@BranchID "
                 End If
@@ -87,10 +87,10 @@ Partial Public Class ProductData
                         " and  Products.BranchID=SubCategories.BranchID and Products.CompID=SubCategories.CompID  INNER JOIN  dbo.Tax ON dbo.Products.P_Tax = dbo.Tax.Tax_ID  where   Products.CompID=@CompID  And Products.BranchID=@BranchID "
                 Else
                     ' A LEFT JOIN restricted to StoreNo keeps products that have no row in that
-                    ' store. ISNULL then reports their quantity as 0. Totalprofit still uses
-                    ' Products.P_Current_Qnty.
+                    ' store. ISNULL then reports their quantity as 0. Totalprofit uses the same
+                    ' store quantity.
                     cmd.CommandText = " SELECT    Products.P_Barcode, SubCategories.Sub_Cat_ADesc AS Col_Sub2, Products.P_ADesc, CONVERT(DECIMAL(18, 4), Products.P_Cost * (Tax.Tax_Value / 100 + 1)) AS P_Cost, ISNULL(mult. P_Current_Qnty,0) as P_Current_Qnty,Products.P_ID, CONVERT(DECIMAL(18, 3), " &
-                              "                    Products.P_Price1 * (Tax.Tax_Value / 100 + 1)) AS PriceSale,Products.P_Price3 * (Tax.Tax_Value / 100 + 1) AS PriceSale2, CONVERT(DECIMAL(18, 3) ,( Products.P_Price1 * (Tax.Tax_Value / 100 + 1) - (Products.P_Cost * (Tax.Tax_Value / 100 + 1))) * Products.P_Current_Qnty  )  " &
+                              "                    Products.P_Price1 * (Tax.Tax_Value / 100 + 1)) AS PriceSale,Products.P_Price3 * (Tax.Tax_Value / 100 + 1) AS PriceSale2, CONVERT(DECIMAL(18, 3) ,( Products.P_Price1 * (Tax.Tax_Value / 100 + 1) - (Products.P_Cost * (Tax.Tax_Value / 100 + 1))) * ISNULL(mult.P_Current_Qnty,0)  )  " &
                               "                AS Totalprofit ,Tax.Tax_Value  ,Products.DateValidPeriod  as DateValidPeriod  FROM         Products INNER JOIN " &
                               " SubCategories ON Products.P_SubCat_No = SubCategories.Sub_Cat_ID  and  Products.BranchID=SubCategories.BranchID and Products.CompID=SubCategories.CompID  INNER JOIN  " &
                               " Tax ON Products.P_Tax = Tax.Tax_ID left  
@@ -105,15 +105,14 @@ Partial Public Class ProductData
                         "           SubCategories ON Products.P_SubCat_No = SubCategories.Sub_Cat_ID  and  Products.BranchID=SubCategories.BranchID and Products.CompID=SubCategories.CompID  INNER JOIN   " &
                         "Tax ON Products.P_Tax = Tax.Tax_ID where   Products.CompID=@CompID  And Products.BranchID=@BranchID "
                     Else
-                        ' This LEFT JOIN matches on barcode only, with no branch or store
-                        ' condition. A product with several MultiStoreQuantity rows appears once
-                        ' per row.
+                        ' This LEFT JOIN matches on barcode, branch and StoreNo, so a product
+                        ' appears once, with quantity 0 when the store has no row for it.
                         cmd.CommandText = " SELECT  Products.P_Barcode, SubCategories.Sub_Cat_ADesc AS Col_Sub2, Products.P_ADesc, CONVERT(DECIMAL(18, 4), Products.P_Cost * (Tax.Tax_Value / 100 + 1)) AS P_Cost, ISNULL(mult. P_Current_Qnty,0) as P_Current_Qnty,Products.P_ID, CONVERT(DECIMAL(18, 3), " &
                     "    Products.P_Price1 * (Tax.Tax_Value / 100 + 1)) AS PriceSale,Products.P_Price3 * (Tax.Tax_Value / 100 + 1) AS PriceSale2, CONVERT(DECIMAL(18, 3) ,( Products.P_Price1 * (Tax.Tax_Value / 100 + 1) - (Products.P_Cost * (Tax.Tax_Value / 100 + 1))) * Products.P_Current_Qnty  )  " &
                     "  AS Totalprofit  ,Tax.Tax_Value , Products.DateValidPeriod  as DateValidPeriod  FROM   Products INNER JOIN  " &
                     " SubCategories On Products.P_SubCat_No = SubCategories.Sub_Cat_ID   and  Products.BranchID=SubCategories.BranchID and Products.CompID=SubCategories.CompID  INNER JOIN   " &
                     "Tax On Products.P_Tax = Tax.Tax_ID left  " &
-                    "JOIN MultiStoreQuantity Mult On Mult.ProductNo  =Products.P_Barcode  where   Products.CompID=@CompID  And Products.BranchID=@BranchID "
+                    "JOIN MultiStoreQuantity Mult On Products.BranchID = Mult.BranchID and Mult.ProductNo  =Products.P_Barcode And Mult.StoreNo = @StoreNo  where   Products.CompID=@CompID  And Products.BranchID=@BranchID "
                     End If
                 Else
                     If CheckStoreNo(StoreNo, CompID, BranchID) Then
@@ -160,6 +159,7 @@ Partial Public Class ProductData
         ' added once after the text is complete.
         cmd.Parameters.AddWithValue("@CompID", CompID)
         cmd.Parameters.AddWithValue("@BranchID", BranchID)
+        cmd.Parameters.AddWithValue("@StoreNo", StoreNo)
         myAdapter.SelectCommand = cmd
         ' Fill opens the closed connection itself and closes it again when done.
         myAdapter.Fill(myTable)
