@@ -27,8 +27,8 @@ Partial Public Class ProductData
                 If dt.Rows.Count > 0 Then
                     ' When the move takes the whole on-hand quantity, the running cost figures are
                     ' cleared and the row's entire P_Cost moves with it. Otherwise the figures are
-                    ' kept and P_Cost is lastcost times the on-hand quantity. For example,
-                    ' lastcost 2.5 with 10 on hand gives 25.
+                    ' kept and P_Cost is lastcost times the moved quantity. For example,
+                    ' lastcost 2.5 with 2 moved gives 5.
                     If Val(dt.Rows(0)("P_Current_Qnty").ToString) = Val(Qty) Then
                         lastcost = 0
                         LowerCost = 0
@@ -38,7 +38,7 @@ Partial Public Class ProductData
                         lastcost = Val(dt.Rows(0)("lastcost").ToString)
                         LowerCost = Val(dt.Rows(0)("LowerCost").ToString)
                         HeightCost = Val(dt.Rows(0)("HeightCost").ToString)
-                        P_Cost = Val(dt.Rows(0)("lastcost").ToString) * Val(dt.Rows(0)("P_Current_Qnty").ToString)
+                        P_Cost = Val(dt.Rows(0)("lastcost").ToString) * Val(Qty)
                     End If
                 End If
             Catch ex As Exception
@@ -69,7 +69,7 @@ Partial Public Class ProductData
                         lastcost = Val(dt.Rows(0)("lastcost").ToString)
                         LowerCost = Val(dt.Rows(0)("LowerCost").ToString)
                         HeightCost = Val(dt.Rows(0)("HeightCost").ToString)
-                        P_Cost = Val(dt.Rows(0)("lastcost").ToString) * Val(dt.Rows(0)("P_Current_Qnty").ToString)
+                        P_Cost = Val(dt.Rows(0)("lastcost").ToString) * Val(Qty)
                     End If
                 End If
             Catch ex As Exception
@@ -101,7 +101,7 @@ Partial Public Class ProductData
                         lastcost = Val(dt.Rows(0)("lastcost").ToString)
                         LowerCost = Val(dt.Rows(0)("LowerCost").ToString)
                         HeightCost = Val(dt.Rows(0)("HeightCost").ToString)
-                        P_Cost = Val(dt.Rows(0)("lastcost").ToString) * Val(dt.Rows(0)("P_Current_Qnty").ToString)
+                        P_Cost = Val(dt.Rows(0)("lastcost").ToString) * Val(Qty)
                     End If
                 End If
             Catch ex As Exception
@@ -128,7 +128,7 @@ Partial Public Class ProductData
                         lastcost = Val(dt.Rows(0)("lastcost").ToString)
                         LowerCost = Val(dt.Rows(0)("LowerCost").ToString)
                         HeightCost = Val(dt.Rows(0)("HeightCost").ToString)
-                        P_Cost = Val(dt.Rows(0)("lastcost").ToString) * Val(dt.Rows(0)("P_Current_Qnty").ToString)
+                        P_Cost = Val(dt.Rows(0)("lastcost").ToString) * Val(Qty)
                     End If
                 End If
             Catch ex As Exception
@@ -148,15 +148,21 @@ Partial Public Class ProductData
             sqlComTo.Parameters.AddWithValue("@CompID", CompID)
             sqlComTo.Parameters.AddWithValue("@BranchID", BranchID)
         End If
-        ' Both updates run on one connection, source first and then destination, with no
-        ' transaction. An error in the source update skips the destination. An error in the
-        ' destination leaves the source already decreased. Errors are swallowed, and the function
-        ' returns Nothing either way.
+        ' Both updates run on one connection, source first and then destination, in one
+        ' transaction. An error in either update undoes both and is passed on to the caller;
+        ' otherwise the function returns Nothing.
+        Dim tr As SqlClient.SqlTransaction = Nothing
         Try
             DBcon.Open()
+            tr = DBcon.BeginTransaction()
+            sqlComFrom.Transaction = tr
+            sqlComTo.Transaction = tr
             sqlComFrom.ExecuteNonQuery()
             sqlComTo.ExecuteNonQuery()
+            tr.Commit()
         Catch ex As Exception
+            If tr IsNot Nothing Then tr.Rollback()
+            Throw
         Finally
             If DBcon.State = ConnectionState.Open Then DBcon.Close()
         End Try
@@ -172,10 +178,9 @@ Partial Public Class ProductData
         ' MIN with no GROUP BY always yields one row, and on a day with no invoices Min1 is
         ' DBNull. Fill opens and closes the connection itself. Any error returns Nothing.
         sCode.CommandText = "SELECT  MIN(Invoice_No) AS Min1 FROM MasterInvoice WHERE  (Sell_Date = @FromDate1) and Branch_No =@Branch_No"
-        ' Format followed by CDate drops the time, so the equality on Sell_Date compares whole
-        ' days. The dd/MM/yyyy text is parsed back with the current culture, so that culture must
-        ' read the day first.
-        FromDate1 = CDate(Format(FromDate1, "dd/MM/yyyy"))
+        ' Taking the Date part drops the time, so the equality on Sell_Date compares whole
+        ' days.
+        FromDate1 = CDate(FromDate1).Date
         sCode.Parameters.AddWithValue("@FromDate1", FromDate1)
         sCode.Parameters.AddWithValue("@Branch_No", BranchNo)
 
@@ -286,6 +291,7 @@ Partial Public Class ProductData
             DBcon.Open()
             sqlComUpdateProduct.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         Finally
             If DBcon.State = ConnectionState.Open Then DBcon.Close()
         End Try
