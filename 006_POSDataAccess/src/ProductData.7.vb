@@ -117,16 +117,18 @@ Partial Public Class ProductData
             Command.Parameters.AddWithValue("@CompID", CompID)
             Command.Parameters.AddWithValue("@BranchID", BranchID)
 
-            ' Errors from the update are swallowed and the row count is not checked, so an unknown
+            ' The row count is not checked, so an unknown
             ' barcode changes nothing without notice.
             Try
                 Connection.Open()
                 Command.ExecuteNonQuery()
             Catch ex As Exception
+                Throw
             Finally
                 If Connection.State = ConnectionState.Open Then Connection.Close()
             End Try
         Catch ex As Exception
+            Throw
         End Try
         Return Result
     End Function
@@ -153,6 +155,7 @@ and CompID=@CompID and BranchID=@BranchID
             Command.Parameters.AddWithValue("@BranchID", BranchID)
             Command.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         Finally
             If Connection.State = ConnectionState.Open Then Connection.Close()
         End Try
@@ -201,6 +204,7 @@ and CompID=@CompID and BranchID=@BranchID "
             Connection.Open()
             Command.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         Finally
             If Connection.State = ConnectionState.Open Then Connection.Close()
         End Try
@@ -263,6 +267,7 @@ and CompID=@CompID and BranchID=@BranchID "
             Connection.Open()
             Command.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         Finally
             If Connection.State = ConnectionState.Open Then Connection.Close()
         End Try
@@ -288,6 +293,7 @@ and CompID=@CompID and BranchID=@BranchID "
             Connection.Open()
             Command.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         Finally
             If Connection.State = ConnectionState.Open Then Connection.Close()
         End Try
@@ -461,7 +467,7 @@ WHERE Altratv_item_of_prodact.P_Barcod = @P_Barcod and Altratv_item_of_prodact.C
                 Command.CommandText = " SELECT    RIGHT(Products.P_Barcode,9) AS Barcode, Products.P_ADesc As Descriptions,Sub_Cat_ADesc AS Categoriy, CONVERT(DECIMAL(18, 4), Products.P_Cost * (Tax.Tax_Value / 100 + 1)) AS Cost, Products.P_Current_Qnty AS Quantity, CONVERT(DECIMAL(18, 3),                     Products.P_Price1 * (Tax.Tax_Value / 100 + 1)) AS Price, P_Price3 as  Price3," _
                     & "CONVERT(DECIMAL(18, 3), Products.P_Price1 * (Tax.Tax_Value / 100 + 1) - Products.P_Cost * (Tax.Tax_Value / 100 + 1))" _
                   & "                 AS [Total profit] ,Tax.Tax_Value AS [Tax%]  FROM         Products INNER JOIN" _
-                  & "            Tax ON Products.P_Tax = Tax.Tax_ID INNER JOIN SubCategories ON Products. P_SubCat_No = SubCategories.Sub_Cat_ID  and Products.CompID=SubCategories.BranchID " _
+                  & "            Tax ON Products.P_Tax = Tax.Tax_ID INNER JOIN SubCategories ON Products. P_SubCat_No = SubCategories.Sub_Cat_ID  and Products.BranchID=SubCategories.BranchID " _
                   & " WHERE     (Products.P_Current_Qnty <> 0)   and Products.CompID=@CompID and Products.BranchID=@BranchID "
 
             Else
@@ -471,14 +477,14 @@ WHERE Altratv_item_of_prodact.P_Barcod = @P_Barcod and Altratv_item_of_prodact.C
                     Command.CommandText = " SELECT     RIGHT(Products.P_Barcode,7) AS Barcode, Products.P_ADesc As Descriptions,Sub_Cat_ADesc AS Categoriy, CONVERT(DECIMAL(18, 4), Products.P_Cost * (Tax.Tax_Value / 100 + 1)) AS Cost, Products.P_Current_Qnty AS Quantity, CONVERT(DECIMAL(18, 3),                     Products.P_Price1 * (Tax.Tax_Value / 100 + 1)) AS PriceSale,P_Price3 as  Price3," _
                         & "CONVERT(DECIMAL(18, 3), Products.P_Price1 * (Tax.Tax_Value / 100 + 1) - Products.P_Cost * (Tax.Tax_Value / 100 + 1))" _
                   & "                 AS [Total profit]  ,Tax.Tax_Value  AS [Tax%]  FROM         Products INNER JOIN" _
-                  & "            Tax ON Products.P_Tax = Tax.Tax_ID INNER JOIN SubCategories ON Products. P_SubCat_No = SubCategories.Sub_Cat_ID    and Products.CompID=SubCategories.BranchID  " _
+                  & "            Tax ON Products.P_Tax = Tax.Tax_ID INNER JOIN SubCategories ON Products. P_SubCat_No = SubCategories.Sub_Cat_ID    and Products.BranchID=SubCategories.BranchID  " _
                   & " WHERE     (Products.P_Current_Qnty <> 0)  and Products.CompID=@CompID and Products.BranchID=@BranchID "
 
                 Else
                     Command.CommandText = " SELECT     RIGHT(Products.P_Barcode,7) AS Barcode, Products.P_ADesc As Descriptions,Sub_Cat_ADesc AS Categoriy, CONVERT(DECIMAL(18, 4), Products.P_Cost) AS Cost, Products.P_Current_Qnty AS Quantity, CONVERT(DECIMAL(18, 3),                     Products.P_Price1 ) AS Price,P_Price3 as  Price3," _
                     & "CONVERT(DECIMAL(18, 3), Products.P_Price1  - Products.P_Cost)" _
                   & "                 AS [Total profit]  ,Tax.Tax_Value  AS [Tax%]  FROM         Products INNER JOIN" _
-                  & "            Tax ON Products.P_Tax = Tax.Tax_ID INNER JOIN SubCategories ON Products. P_SubCat_No = SubCategories.Sub_Cat_ID  and Products.CompID=SubCategories.BranchID  " _
+                  & "            Tax ON Products.P_Tax = Tax.Tax_ID INNER JOIN SubCategories ON Products. P_SubCat_No = SubCategories.Sub_Cat_ID  and Products.BranchID=SubCategories.BranchID  " _
                   & " WHERE     (Products.P_Current_Qnty <> 0)  and Products.CompID=@CompID and Products.BranchID=@BranchID "
 
                 End If
@@ -488,19 +494,19 @@ WHERE Altratv_item_of_prodact.P_Barcod = @P_Barcod and Altratv_item_of_prodact.C
                 Command.CommandText = " SELECT     RIGHT(Products.P_Barcode,7) AS Barcode, Products.P_ADesc As Descriptions,Sub_Cat_ADesc AS Categoriy, CONVERT(DECIMAL(18, 4), Products.P_Cost * (Tax.Tax_Value / 100 + 1)) AS Cost, Products.P_Current_Qnty AS Quantity, CONVERT(DECIMAL(18, 3),                     Products.P_Price1 * (Tax.Tax_Value / 100 + 1)) AS Price,P_Price3 as  Price3," _
                     & "CONVERT(DECIMAL(18, 3), Products.P_Price1 * (Tax.Tax_Value / 100 + 1) - Products.P_Cost * (Tax.Tax_Value / 100 + 1))" _
                   & "                 AS [Total profit] ,Tax.Tax_Value AS [Tax%]   FROM         Products INNER JOIN" _
-                  & "            Tax ON Products.P_Tax = Tax.Tax_ID INNER JOIN SubCategories ON Products. P_SubCat_No = SubCategories.Sub_Cat_ID   and Products.CompID=SubCategories.BranchID  where   Products.CompID=@CompID And Products.BranchID=@BranchID "
+                  & "            Tax ON Products.P_Tax = Tax.Tax_ID INNER JOIN SubCategories ON Products. P_SubCat_No = SubCategories.Sub_Cat_ID   and Products.BranchID=SubCategories.BranchID  where   Products.CompID=@CompID And Products.BranchID=@BranchID "
             Else
                 If PriceType = 1 Then
                     Command.CommandText = " Select     RIGHT(Products.P_Barcode,7) As Barcode, Products.P_ADesc As Descriptions,Sub_Cat_ADesc As Categoriy, CONVERT(Decimal(18, 4), Products.P_Cost * (Tax.Tax_Value / 100 + 1)) As Cost, Products.P_Current_Qnty As Quantity, CONVERT(Decimal(18, 3),                     Products.P_Price1 * (Tax.Tax_Value / 100 + 1)) As Price,P_Price3 As  Price3," _
                         & "CONVERT(Decimal(18, 3), Products.P_Price1 * (Tax.Tax_Value / 100 + 1) - Products.P_Cost * (Tax.Tax_Value / 100 + 1))" _
                   & "                 As [Total profit]  ,Tax.Tax_Value As [Tax%]   FROM         Products INNER JOIN" _
-                  & "            Tax On Products.P_Tax = Tax.Tax_ID INNER JOIN SubCategories On Products. P_SubCat_No = SubCategories.Sub_Cat_ID  and Products.CompID=SubCategories.BranchID " _
+                  & "            Tax On Products.P_Tax = Tax.Tax_ID INNER JOIN SubCategories On Products. P_SubCat_No = SubCategories.Sub_Cat_ID  and Products.BranchID=SubCategories.BranchID " _
                   & "                where   Products.CompID=@CompID And Products.BranchID=@BranchID "
                 Else
                     Command.CommandText = " Select     RIGHT(Products.P_Barcode,7) As Barcode, Products.P_ADesc As Descriptions,Sub_Cat_ADesc As Categoriy, CONVERT(Decimal(18, 4), Products.P_Cost) As Cost, Products.P_Current_Qnty As Quantity, CONVERT(Decimal(18, 3),                     Products.P_Price1 ) As Price,P_Price3 As  Price3," _
                         & "CONVERT(Decimal(18, 3), Products.P_Price1  - Products.P_Cost)" _
                   & "                 As [Total profit]  ,Tax.Tax_Value As [Tax%]   FROM         Products INNER JOIN" _
-                  & "            Tax On Products.P_Tax = Tax.Tax_ID INNER JOIN SubCategories On Products. P_SubCat_No = SubCategories.Sub_Cat_ID  and Products.CompID=SubCategories.BranchID  " _
+                  & "            Tax On Products.P_Tax = Tax.Tax_ID INNER JOIN SubCategories On Products. P_SubCat_No = SubCategories.Sub_Cat_ID  and Products.BranchID=SubCategories.BranchID  " _
                   & "  where   Products.CompID=@CompID And Products.BranchID=@BranchID "
                 End If
             End If
