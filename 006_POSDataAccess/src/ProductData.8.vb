@@ -24,11 +24,9 @@ Partial Public Class ProductData
                 SearchCommand.CommandText = " Select    Products.P_Barcode As Barcode, Products.P_ADesc As Description,Sub_Cat_ADesc As Category, CONVERT(Decimal(18, 4), Products.P_Cost * (Tax.Tax_Value / 100 + 1)) As Cost, Products.P_Current_Qnty As Quantity, CONVERT(Decimal(18, 3),                     Products.P_Price1 * (Tax.Tax_Value / 100 + 1)) As SalesPrice, CONVERT(Decimal(18, 3), Products.P_Price1 * (Tax.Tax_Value / 100 + 1) - Products.P_Cost * (Tax.Tax_Value / 100 + 1))                  As [Total profit] ,Tax.Tax_Value As [Tax%]  FROM         Products INNER JOIN            Tax On Products.P_Tax = Tax.Tax_ID INNER JOIN SubCategories On Products. P_SubCat_No = SubCategories.Sub_Cat_ID  and Products.CompID=SubCategories.BranchID  WHERE     (Products.P_Current_Qnty <> 0) And Products.CompID=@CompID And Products.BranchID=@BranchID "
             Else
                 If PriceType = 1 Then
-                    ' In this branch the profit expression has no alias and comes before
-                    ' SalesPrice. The filled table therefore names and orders that column
-                    ' differently from the other branches. Callers that read by column name or
-                    ' position must allow for this.
-                    SearchCommand.CommandText = " Select     Products.P_Barcode As Barcode, Products.P_ADesc As Description,Sub_Cat_ADesc As Category, CONVERT(Decimal(18, 4), Products.P_Cost * (Tax.Tax_Value / 100 + 1)) As Cost, Products.P_Current_Qnty As Quantity, CONVERT(Decimal(18, 3), Products.P_Price1 * (Tax.Tax_Value / 100 + 1) - Products.P_Cost * (Tax.Tax_Value / 100 + 1))    , Convert(Decimal(18, 3), (Products.P_Price1 * (Tax.Tax_Value / 100 + 1))) As SalesPrice ,                   Tax.Tax_Value  As [Tax%]  FROM         Products INNER JOIN            Tax On Products.P_Tax = Tax.Tax_ID INNER JOIN SubCategories On Products. P_SubCat_No = SubCategories.Sub_Cat_ID  and Products.CompID=SubCategories.BranchID  WHERE     (Products.P_Current_Qnty <> 0) And Products.CompID=@CompID And Products.BranchID=@BranchID "
+                    ' In this branch the profit column is named [Total profit] and follows
+                    ' SalesPrice, as in the other branches.
+                    SearchCommand.CommandText = " Select     Products.P_Barcode As Barcode, Products.P_ADesc As Description,Sub_Cat_ADesc As Category, CONVERT(Decimal(18, 4), Products.P_Cost * (Tax.Tax_Value / 100 + 1)) As Cost, Products.P_Current_Qnty As Quantity, Convert(Decimal(18, 3), (Products.P_Price1 * (Tax.Tax_Value / 100 + 1))) As SalesPrice , CONVERT(Decimal(18, 3), Products.P_Price1 * (Tax.Tax_Value / 100 + 1) - Products.P_Cost * (Tax.Tax_Value / 100 + 1))    As [Total profit] ,                   Tax.Tax_Value  As [Tax%]  FROM         Products INNER JOIN            Tax On Products.P_Tax = Tax.Tax_ID INNER JOIN SubCategories On Products. P_SubCat_No = SubCategories.Sub_Cat_ID  and Products.CompID=SubCategories.BranchID  WHERE     (Products.P_Current_Qnty <> 0) And Products.CompID=@CompID And Products.BranchID=@BranchID "
 
                 Else
                     SearchCommand.CommandText = " Select     Products.P_Barcode As Barcode, Products.P_ADesc As Description,Sub_Cat_ADesc As Category, CONVERT(Decimal(18, 4), Products.P_Cost) As Cost, Products.P_Current_Qnty As Quantity, CONVERT(Decimal(18, 3),                     Products.P_Price1 ) As SalesPrice, CONVERT(Decimal(18, 3), Products.P_Price1  - Products.P_Cost)                  As [Total profit]  ,Tax.Tax_Value  As [Tax%]  FROM         Products INNER JOIN            Tax On Products.P_Tax = Tax.Tax_ID INNER JOIN SubCategories On Products. P_SubCat_No = SubCategories.Sub_Cat_ID  and Products.CompID=SubCategories.BranchID  WHERE     (Products.P_Current_Qnty <> 0) And Products.CompID=@CompID And Products.BranchID=@BranchID "
@@ -37,10 +35,10 @@ Partial Public Class ProductData
         Else
 
             If WithTax = False Then
-                ' This text already has its own WHERE, which filters on BranchID only, so the
-                ' WHERE appended below is not added to it. The @CompID parameter is still added
-                ' later; an unreferenced parameter does not make SQL Server reject the command.
-                SearchCommand.CommandText = " Select     Products.P_Barcode As Barcode, Products.P_ADesc As Description,Sub_Cat_ADesc As Category, CONVERT(Decimal(18, 4), Products.P_Cost * (Tax.Tax_Value / 100 + 1)) As Cost, Products.P_Current_Qnty As Quantity, CONVERT(Decimal(18, 3),                     Products.P_Price1 * (Tax.Tax_Value / 100 + 1)) As SalesPrice, CONVERT(Decimal(18, 3), Products.P_Price1 * (Tax.Tax_Value / 100 + 1) - Products.P_Cost * (Tax.Tax_Value / 100 + 1))                  As [Total profit] ,Tax.Tax_Value As [Tax%]   FROM         Products INNER JOIN            Tax On Products.P_Tax = Tax.Tax_ID INNER JOIN SubCategories On Products. P_SubCat_No = SubCategories.Sub_Cat_ID  and Products.CompID=SubCategories.BranchID where   Products.BranchID=@BranchID "
+                ' This text already has its own WHERE, which filters on CompID and BranchID, so the
+                ' WHERE appended below is not added to it. The @CompID parameter is added later
+                ' with the others.
+                SearchCommand.CommandText = " Select     Products.P_Barcode As Barcode, Products.P_ADesc As Description,Sub_Cat_ADesc As Category, CONVERT(Decimal(18, 4), Products.P_Cost * (Tax.Tax_Value / 100 + 1)) As Cost, Products.P_Current_Qnty As Quantity, CONVERT(Decimal(18, 3),                     Products.P_Price1 * (Tax.Tax_Value / 100 + 1)) As SalesPrice, CONVERT(Decimal(18, 3), Products.P_Price1 * (Tax.Tax_Value / 100 + 1) - Products.P_Cost * (Tax.Tax_Value / 100 + 1))                  As [Total profit] ,Tax.Tax_Value As [Tax%]   FROM         Products INNER JOIN            Tax On Products.P_Tax = Tax.Tax_ID INNER JOIN SubCategories On Products. P_SubCat_No = SubCategories.Sub_Cat_ID  and Products.CompID=SubCategories.BranchID where   Products.CompID=@CompID And Products.BranchID=@BranchID "
             Else
                 If PriceType = 1 Then
 
@@ -96,13 +94,13 @@ Partial Public Class ProductData
 
 
         If WithTax = False Then
-            SearchCommand.CommandText = " Select    Products.P_Barcode As Barcode, Products.P_ADesc As Descriptions,Sub_Cat_ADesc As Categoriy, CONVERT(Decimal(18, 4), Products.P_Cost / (Tax.Tax_Value / 100 + 1)) As Cost, Products.P_Current_Qnty As Quantity, CONVERT(Decimal(18, 3),                     Products.P_Price1 / (Tax.Tax_Value / 100 + 1)) As Price ,Tax.Tax_Value As [Tax%]  FROM         Products INNER JOIN            Tax On Products.P_Tax = Tax.Tax_ID INNER JOIN SubCategories On Products. P_SubCat_No = SubCategories.Sub_Cat_ID  WHERE     (Products.P_Current_Qnty <> 0) And CompID=@CompID And BranchID=@BranchID  "
+            SearchCommand.CommandText = " Select    Products.P_Barcode As Barcode, Products.P_ADesc As Descriptions,Sub_Cat_ADesc As Categoriy, CONVERT(Decimal(18, 4), Products.P_Cost / (Tax.Tax_Value / 100 + 1)) As Cost, Products.P_Current_Qnty As Quantity, CONVERT(Decimal(18, 3),                     Products.P_Price1 / (Tax.Tax_Value / 100 + 1)) As Price ,Tax.Tax_Value As [Tax%]  FROM         Products INNER JOIN            Tax On Products.P_Tax = Tax.Tax_ID INNER JOIN SubCategories On Products. P_SubCat_No = SubCategories.Sub_Cat_ID  WHERE     (Products.P_Current_Qnty <> 0) And Products.CompID=@CompID And Products.BranchID=@BranchID  "
         Else
             If PriceType = 1 Then
-                SearchCommand.CommandText = " Select     Products.P_Barcode As Barcode, Products.P_ADesc As Descriptions,Sub_Cat_ADesc As Categoriy, CONVERT(Decimal(18, 4), Products.P_Cost / (Tax.Tax_Value / 100 + 1)) As Cost, Products.P_Current_Qnty As Quantity, CONVERT(Decimal(18, 3),                     Products.P_Price1 / (Tax.Tax_Value / 100 + 1)) As PriceSale ,Tax.Tax_Value  As [Tax%]  FROM         Products INNER JOIN            Tax On Products.P_Tax = Tax.Tax_ID INNER JOIN SubCategories On Products. P_SubCat_No = SubCategories.Sub_Cat_ID  WHERE     (Products.P_Current_Qnty <> 0)  And CompID=@CompID And BranchID=@BranchID "
+                SearchCommand.CommandText = " Select     Products.P_Barcode As Barcode, Products.P_ADesc As Descriptions,Sub_Cat_ADesc As Categoriy, CONVERT(Decimal(18, 4), Products.P_Cost / (Tax.Tax_Value / 100 + 1)) As Cost, Products.P_Current_Qnty As Quantity, CONVERT(Decimal(18, 3),                     Products.P_Price1 / (Tax.Tax_Value / 100 + 1)) As PriceSale ,Tax.Tax_Value  As [Tax%]  FROM         Products INNER JOIN            Tax On Products.P_Tax = Tax.Tax_ID INNER JOIN SubCategories On Products. P_SubCat_No = SubCategories.Sub_Cat_ID  WHERE     (Products.P_Current_Qnty <> 0)  And Products.CompID=@CompID And Products.BranchID=@BranchID "
 
             Else
-                SearchCommand.CommandText = " Select     Products.P_Barcode As Barcode, Products.P_ADesc As Descriptions,Sub_Cat_ADesc As Categoriy, CONVERT(Decimal(18, 4), Products.P_Cost) As Cost, Products.P_Current_Qnty As Quantity, CONVERT(Decimal(18, 3),                     Products.P_Price1 ) As Price, CONVERT(Decimal(18, 3), Products.P_Price1  - Products.P_Cost)                  As [Total profit]  ,Tax.Tax_Value  As [Tax%]  FROM         Products INNER JOIN            Tax On Products.P_Tax = Tax.Tax_ID INNER JOIN SubCategories On Products. P_SubCat_No = SubCategories.Sub_Cat_ID  WHERE     (Products.P_Current_Qnty <> 0)  And CompID=@CompID And BranchID=@BranchID "
+                SearchCommand.CommandText = " Select     Products.P_Barcode As Barcode, Products.P_ADesc As Descriptions,Sub_Cat_ADesc As Categoriy, CONVERT(Decimal(18, 4), Products.P_Cost) As Cost, Products.P_Current_Qnty As Quantity, CONVERT(Decimal(18, 3),                     Products.P_Price1 ) As Price, CONVERT(Decimal(18, 3), Products.P_Price1  - Products.P_Cost)                  As [Total profit]  ,Tax.Tax_Value  As [Tax%]  FROM         Products INNER JOIN            Tax On Products.P_Tax = Tax.Tax_ID INNER JOIN SubCategories On Products. P_SubCat_No = SubCategories.Sub_Cat_ID  WHERE     (Products.P_Current_Qnty <> 0)  And Products.CompID=@CompID And Products.BranchID=@BranchID "
             End If
         End If
 
@@ -274,8 +272,8 @@ Partial Public Class ProductData
 
     ''' <summary>
     ''' Sets the quantity of an existing store row and never inserts one, so if no row matches,
-    ''' nothing changes. Any error from Open or ExecuteNonQuery is caught and dropped, so the call
-    ''' returns normally whether or not a row changed. The returned table is always Nothing.
+    ''' nothing changes. Any error from Open or ExecuteNonQuery is passed on to the caller after
+    ''' the connection is closed. The returned table is always Nothing.
     ''' </summary>
     Public Shared Function UpdatetMultQTy(ByVal Barcode As String, ByVal Store_No As Integer, ByVal NewQty As Integer, ByVal CompID As Integer, ByVal BranchID As Integer) As DataTable
         Dim dt As DataTable
@@ -298,6 +296,7 @@ Partial Public Class ProductData
             SqlConn.Open()
             SearchCommand.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         Finally
             SqlConn.Close()
         End Try
@@ -305,7 +304,7 @@ Partial Public Class ProductData
     End Function
     ''' <summary>
     ''' Inserts a new store row with lastcost, LowerCost and HeightCost set to 0 and P_Cost set from
-    ''' cost. Any error, including a duplicate row if the table rejects one, is caught and dropped.
+    ''' cost. Any error, including a duplicate row if the table rejects one, is passed on to the caller.
     ''' The result is always Nothing.
     ''' </summary>
     Public Shared Function InsertMulteQty(ByVal Barcode As String, ByVal Store_No As Integer, ByVal NewQty As Integer, ByVal cost As Double, ByVal CompID As Integer, ByVal BranchID As Integer) As DataTable
@@ -331,6 +330,7 @@ Partial Public Class ProductData
             SqlConn.Open()
             SearchCommand.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         Finally
             SqlConn.Close()
         End Try
@@ -350,7 +350,7 @@ Partial Public Class ProductData
 
         SearchCommand.Connection = SqlConn
 
-        WhereCriteria = " Select     Products.P_ID, Products.P_ADesc, SubCategories.Sub_Cat_ADesc, Products.P_Current_Qnty FROM         Products INNER JOIN   SubCategories On Products.P_SubCat_No = SubCategories.Sub_Cat_ID where  1 = 1    And CompID=@CompID And BranchID=@BranchID "
+        WhereCriteria = " Select     Products.P_ID, Products.P_ADesc, SubCategories.Sub_Cat_ADesc, Products.P_Current_Qnty FROM         Products INNER JOIN   SubCategories On Products.P_SubCat_No = SubCategories.Sub_Cat_ID where  1 = 1    And Products.CompID=@CompID And Products.BranchID=@BranchID "
 
         ' Each optional filter adds both its SQL fragment and its typed parameter. The two must be
         ' added or skipped together, or the command fails on an undeclared or unused name.
@@ -372,12 +372,13 @@ Partial Public Class ProductData
 
         Try
             ' Because the connection is opened here, Fill leaves it open, and the Finally block
-            ' closes it. If anything fails, the error is dropped and the DataSet comes back with
-            ' no tables, so ds.Tables(0) throws in the caller.
+            ' closes it. If anything fails, the error is raised to the caller after the Finally
+            ' block has run.
             SqlConn.Open()
             Da.SelectCommand = SearchCommand
             Da.Fill(ds)
         Catch ex As Exception
+            Throw
         Finally
             SqlConn.Close()
         End Try
@@ -408,12 +409,12 @@ Partial Public Class ProductData
         SearchCommand.Parameters.AddWithValue("@CompID", CompID)
         SearchCommand.Parameters.AddWithValue("@BranchID", BranchID)
         Try
-            ' The same catch-and-drop applies here. On failure the DataSet is empty rather than an
-            ' exception being raised.
+            ' As above, a failure is raised to the caller after the connection is closed.
             SqlConn.Open()
             Da.SelectCommand = SearchCommand
             Da.Fill(ds)
         Catch ex As Exception
+            Throw
         Finally
             SqlConn.Close()
 
@@ -463,6 +464,7 @@ GROUP BY SlavePurchase.Item_Barcode,Products.P_Cost, Products.P_Start_Qty
             Da.SelectCommand = SearchCommand
             Da.Fill(ds)
         Catch ex As Exception
+            Throw
         Finally
             SqlConn.Close()
         End Try
@@ -498,6 +500,7 @@ GROUP BY SlavePurchase.Item_Barcode,Products.P_Cost, Products.P_Start_Qty
             Da.SelectCommand = SearchCommand
             Da.Fill(ds)
         Catch ex As Exception
+            Throw
         Finally
             SqlConn.Close()
 
