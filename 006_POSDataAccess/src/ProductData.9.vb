@@ -484,6 +484,8 @@ Partial Public Class ProductData
 
             sqlCmd.ExecuteNonQuery()
         Catch ex As Exception
+        Finally
+            If sqlConn.State = ConnectionState.Open Then sqlConn.Close()
         End Try
     End Sub
 
@@ -539,7 +541,7 @@ Partial Public Class ProductData
                     ' Each MakeDirectory failure is ignored, because the request fails when the
                     ' folder already exists. Later steps rely on the folders being there.
                     Dim Request As FtpWebRequest
-                    Request = WebRequest.Create(FtpURL & "/databases1/Images/" & MainFolder)
+                    Request = WebRequest.Create(FtpURL & "/databases/Images/" & MainFolder)
                     Request.Credentials = New NetworkCredential(FtpUserName, FtpPwd)
                     Request.Method = WebRequestMethods.Ftp.MakeDirectory
                     Try
