@@ -33,6 +33,8 @@ Partial Public Class PurchaseDataAccess
 
             Return Result
         Catch ex As Exception
+        Finally
+            cn.Dispose()
         End Try
 
     End Function
