@@ -108,6 +108,7 @@ Cheque_No, Order_Type_No, Paid_Value, Change_Value,SupplierInvoiceNumber,Note,Pu
         If Not IsNothing(ReceivedStore) Then
             oSqlCommand.Parameters.AddWithValue("@ReceivedStore", ReceivedStore)
         End If
+        tra = Nothing
         Try
             cn.Open()
             tra = cn.BeginTransaction
@@ -145,15 +146,15 @@ Cheque_No, Order_Type_No, Paid_Value, Change_Value,SupplierInvoiceNumber,Note,Pu
                 Else
                     oldQaunt = 0
                 End If
+                ' A Tax of -1 means no tax and is treated as 0%.
+                If dtInformation.Rows(RowIndex)("Tax") <> -1 Then
+                    Tax = dtInformation.Rows(RowIndex)("Tax")
+                Else
+                    Tax = 0
+                End If
                 ' Only rows whose IsReplP1P2 is empty, False or 0 are written as invoice lines.
                 ' All rows still go through the stock update below.
                 If dtInformation.Rows(RowIndex).Item("IsReplP1P2").ToString = "" Or dtInformation.Rows(RowIndex).Item("IsReplP1P2").ToString = "False" Or dtInformation.Rows(RowIndex).Item("IsReplP1P2").ToString = "0" Then
-                    ' A Tax of -1 means no tax and is treated as 0%.
-                    If dtInformation.Rows(RowIndex)("Tax") <> -1 Then
-                        Tax = dtInformation.Rows(RowIndex)("Tax")
-                    Else
-                        Tax = 0
-                    End If
                     ' When the invoice prices include tax, the cost is divided by (1 + Tax/100)
                     ' before saving. For example, 115 at 15% is stored as 100.
                     If InvoiceWithTax Then
@@ -305,7 +306,7 @@ EndOfTransaction:
             Debug.Print(ex.Message)
         Finally
             ' Rollback runs only when id is 0. After a commit, id is still 1.
-            If id = 0 Then
+            If id = 0 And Not IsNothing(tra) Then
                 tra.Rollback()
             End If
             oSqlCommand.Dispose()
@@ -313,7 +314,9 @@ EndOfTransaction:
                 cn.Close()
             End If
             cn.Dispose()
-            tra.Dispose()
+            If Not IsNothing(tra) Then
+                tra.Dispose()
+            End If
         End Try
         ' id 1 converts to True and 0 to False.
         Return (id)
