@@ -40,6 +40,8 @@ Partial Public Class PurchaseDataAccess
             End Using
         Catch ex As Exception
             Debug.Print(ex.Message)
+        Finally
+            ConnINIT.Dispose()
         End Try
     End Function
     ''' <summary>
@@ -81,6 +83,7 @@ where P_ID = @BarcodeNo and CompID = @CompID and BranchID=@BranchID"
             Finally
                 comm.Dispose()
             End Try
+            Return rturn
         Catch ex As Exception
         End Try
     End Function
@@ -275,7 +278,9 @@ where P_ID = @BarcodeNo and CompID = @CompID and BranchID=@BranchID"
 
         Catch ex As Exception
             Debug.Print(ex.Message)
-            tran.Rollback()
+            If tran IsNot Nothing Then
+                tran.Rollback()
+            End If
 
             Return affected
         Finally
@@ -483,6 +488,9 @@ WHERE (ProductNo = @ProductNo) And (StoreNo = @StoreNo) and CompID =@CompID and 
             oSqlConnection.Open()
 
 
+            If tra IsNot Nothing AndAlso tra.Connection IsNot Nothing Then
+                oSqlCommand.Connection = tra.Connection
+            End If
             oSqlCommand.Transaction = tra
 
             oSqlCommand.ExecuteNonQuery()
@@ -493,6 +501,7 @@ WHERE (ProductNo = @ProductNo) And (StoreNo = @StoreNo) and CompID =@CompID and 
 
         Finally
             oSqlCommand.Dispose()
+            oSqlConnection.Dispose()
 
         End Try
 
