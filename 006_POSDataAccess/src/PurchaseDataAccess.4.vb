@@ -55,7 +55,7 @@ Partial Public Class PurchaseDataAccess
                     ' works out to zero raises a divide-by-zero error, which surfaces as "Save
                     ' Failed".
                     strSql = "UPDATE Products SET P_Store_No=@P_Store_No,
-P_cost =((case when Product_Quantity  > 0  then Product_Quantity  else  0 end)*( case when P_cost >0  then P_cost else  0 end) + 
+P_cost =((case when Product_Quantity  > 0  then Product_Quantity  else  0 end)*( case when P_cost >0  then P_cost else  0 end) - 
 (@NewQty *@lastcost ))/(case when  Product_Quantity <= 0 Or P_cost <= 0 then 0  else  Product_Quantity end - @NewQty) ,  P_Current_Qnty = P_Current_Qnty - @NewQty, Product_Quantity =  Product_Quantity - @NewQty , 
 lastcost = @lastcost, LowerCost = CASE WHEN P_Current_Qnty - @NewQty > 0 THEN CASE WHEN LowerCost > 0 
                                           THEN CASE WHEN LowerCost > @lastcost  THEN @lastcost ELSE LowerCost END ELSE @lastcost 
@@ -84,7 +84,7 @@ And ProductNo = @ProductNo and CompID = @CompID and BranchID = @BranchID )> 0 BE
                 Else
                     oSqlCommand.CommandText = " IF (SELECT COUNT(*) FROM MultiStoreQuantity 
 WHERE StoreNo = @StoreNo And ProductNo = @ProductNo and CompID = @CompID and BranchID = @BranchID  )> 0 
-BEGIN UPDATE MultiStoreQuantity SET P_Current_Qnty = P_Current_Qnty - @NewQty, lastcost = @lastcost, P_Cost = CASE WHEN P_Current_Qnty - @NewQty > 0 THEN CASE WHEN P_Current_Qnty>=0 THEN (P_Cost * P_Current_Qnty + @lastcost * @NewQty) / (P_Current_Qnty- @NewQty) ELSE (P_Cost + @lastcost * @NewQty) / @NewQty END ELSE 0 END  ,   LowerCost = CASE WHEN P_Current_Qnty - @NewQty > 0 THEN CASE WHEN LowerCost > 0 THEN CASE WHEN LowerCost > @lastcost THEN @lastcost ELSE LowerCost END ELSE @lastcost END Else 0 End, HeightCost = CASE WHEN P_Current_Qnty - @NewQty > 0 THEN CASE WHEN HeightCost > 0 THEN CASE WHEN HeightCost < @lastcost THEN @lastcost ELSE HeightCost END ELSE @lastcost  END Else 0 End  WHERE (ProductNo = @ProductNo) And (StoreNo = @StoreNo) and MultiStoreQuantity.CompID = @CompID and MultiStoreQuantity.BranchID =@BranchID
+BEGIN UPDATE MultiStoreQuantity SET P_Current_Qnty = P_Current_Qnty - @NewQty, lastcost = @lastcost, P_Cost = CASE WHEN P_Current_Qnty - @NewQty > 0 THEN CASE WHEN P_Current_Qnty>=0 THEN (P_Cost * P_Current_Qnty - @lastcost * @NewQty) / (P_Current_Qnty- @NewQty) ELSE (P_Cost + @lastcost * @NewQty) / @NewQty END ELSE 0 END  ,   LowerCost = CASE WHEN P_Current_Qnty - @NewQty > 0 THEN CASE WHEN LowerCost > 0 THEN CASE WHEN LowerCost > @lastcost THEN @lastcost ELSE LowerCost END ELSE @lastcost END Else 0 End, HeightCost = CASE WHEN P_Current_Qnty - @NewQty > 0 THEN CASE WHEN HeightCost > 0 THEN CASE WHEN HeightCost < @lastcost THEN @lastcost ELSE HeightCost END ELSE @lastcost  END Else 0 End  WHERE (ProductNo = @ProductNo) And (StoreNo = @StoreNo) and MultiStoreQuantity.CompID = @CompID and MultiStoreQuantity.BranchID =@BranchID
 END ELSE 
 BEGIN 
 INSERT INTO MultiStoreQuantity (ProductNo, StoreNo, P_Current_Qnty, lastcost,LowerCost,HeightCost,P_Cost,CompID,BranchID) 
@@ -109,6 +109,7 @@ VALUES (@ProductNo,@StoreNo,@NewQty,@lastcost,@lastcost,@lastcost,@lastcost,@Com
             oSqlCommand.Transaction = tra
             oSqlCommand.ExecuteNonQuery()
             OI = 1
+            Return True
         Catch ex As Exception
             Throw New Exception("Save Failed")
         Finally
@@ -139,10 +140,10 @@ then Product_Quantity  else  0 end)*( case when P_cost >0  then P_cost else  0 e
 lastcost = @lastcost / (SELECT Tax.Tax_Value / 100 + 1 
 FROM Tax 
 WHERE Products.P_Tax = Tax.Tax_ID),  LowerCost = CASE WHEN P_Current_Qnty + @NewQty > 0 THEN CASE WHEN LowerCost > 0 
-THEN CASE WHEN LowerCost > @lastcost THEN @lastcost / (SELECT Tax.Tax_Value / 100 + 1 
+THEN CASE WHEN LowerCost > @lastcost / (SELECT Tax.Tax_Value / 100 + 1 FROM Tax WHERE Products.P_Tax = Tax.Tax_ID) THEN @lastcost / (SELECT Tax.Tax_Value / 100 + 1 
 FROM Tax WHERE Products.P_Tax = Tax.Tax_ID) ELSE LowerCost END ELSE @lastcost /
 (SELECT Tax.Tax_Value / 100 + 1 FROM Tax WHERE Products.P_Tax = Tax.Tax_ID)  END Else 0 End,         HeightCost = CASE WHEN P_Current_Qnty + @NewQty > 0 THEN CASE WHEN HeightCost > 0 
-THEN CASE WHEN HeightCost < @lastcost THEN @lastcost / (SELECT Tax.Tax_Value / 100 + 1 
+THEN CASE WHEN HeightCost < @lastcost / (SELECT Tax.Tax_Value / 100 + 1 FROM Tax WHERE Products.P_Tax = Tax.Tax_ID) THEN @lastcost / (SELECT Tax.Tax_Value / 100 + 1 
 FROM Tax 
 WHERE Products.P_Tax = Tax.Tax_ID) 
 ELSE HeightCost END ELSE @lastcost / (SELECT Tax.Tax_Value / 100 + 1 FROM Tax 
@@ -182,9 +183,9 @@ And ProductNo = @ProductNo and MultiStoreQuantity.CompID = @CompID and MultiStor
                     oSqlCommand.CommandText = " IF (SELECT COUNT(*) FROM MultiStoreQuantity WHERE StoreNo = @StoreNo 
 And ProductNo = @ProductNo and MultiStoreQuantity.CompID = @CompID and MultiStoreQuantity.BranchID =@BranchID)> 0 
 BEGIN 
-UPDATE MultiStoreQuantity SET P_Current_Qnty = P_Current_Qnty + @NewQty, lastcost = @lastcost, P_Cost = CASE WHEN P_Current_Qnty + @NewQty > 0 THEN CASE WHEN P_Current_Qnty>=0 THEN (P_Cost * P_Current_Qnty + @lastcost * @NewQty) / (P_Current_Qnty+ @NewQty) ELSE (P_Cost + @lastcost * @NewQty) / @NewQty END ELSE 0 END  ,   LowerCost = CASE WHEN P_Current_Qnty - @NewQty > 0 THEN CASE WHEN LowerCost > 0 
+UPDATE MultiStoreQuantity SET P_Current_Qnty = P_Current_Qnty + @NewQty, lastcost = @lastcost, P_Cost = CASE WHEN P_Current_Qnty + @NewQty > 0 THEN CASE WHEN P_Current_Qnty>=0 THEN (P_Cost * P_Current_Qnty + @lastcost * @NewQty) / (P_Current_Qnty+ @NewQty) ELSE (P_Cost + @lastcost * @NewQty) / @NewQty END ELSE 0 END  ,   LowerCost = CASE WHEN P_Current_Qnty + @NewQty > 0 THEN CASE WHEN LowerCost > 0 
                             THEN CASE WHEN LowerCost > @lastcost THEN @lastcost ELSE LowerCost END ELSE @lastcost END Else 0 
-                            End, HeightCost = CASE WHEN P_Current_Qnty - @NewQty > 0 THEN CASE WHEN HeightCost > 0 THEN 
+                            End, HeightCost = CASE WHEN P_Current_Qnty + @NewQty > 0 THEN CASE WHEN HeightCost > 0 THEN 
                             CASE WHEN HeightCost < @lastcost THEN @lastcost ELSE HeightCost END ELSE @lastcost  END Else 0 End  WHERE (ProductNo = @ProductNo) And (StoreNo = @StoreNo) and MultiStoreQuantity.CompID = @CompID and MultiStoreQuantity.BranchID =@BranchID
 END 
 ELSE 
@@ -207,6 +208,7 @@ END "
             oSqlCommand.Transaction = tra
             oSqlCommand.ExecuteNonQuery()
             OI = 1
+            Return True
         Catch ex As Exception
             Throw New Exception("Save Failed")
         Finally
