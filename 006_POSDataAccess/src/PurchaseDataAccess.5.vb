@@ -173,9 +173,10 @@ Partial Public Class PurchaseDataAccess
             sqlDaItemGroupInformation.Fill(dtItemGroupInformation)
 
         Catch ex As Exception
+            Throw
         End Try
-        ' Any exception inside the Try is caught with no action, and this table is still returned,
-        ' empty or partly filled. An empty result can mean either no match or a failure.
+        ' Any exception inside the Try is passed on to the caller, so an empty result here means
+        ' no match.
         Return dtItemGroupInformation
 
     End Function
@@ -403,9 +404,10 @@ Partial Public Class PurchaseDataAccess
             sqlConItem.Dispose()
 
         Catch ex As Exception
+            Throw
         End Try
-        ' Any exception inside the Try is caught with no action, and the table is returned as it
-        ' stands. An empty table can mean either an unknown barcode or a failure.
+        ' Any exception inside the Try is passed on to the caller, so an empty table here means
+        ' an unknown barcode.
         Return dtItem
     End Function
 
