@@ -71,6 +71,7 @@ HAVING (INEER.P_ID = @P_ID) and INEER.CompID = @CompID  and INEER.BranchID = @Br
             ' Fill opens the closed connection and closes it again afterwards.
             sqlAdp.Fill(dt)
         Catch ex As Exception
+            Throw
         Finally
             sqlCon.Close()
             sqlAdp.Dispose()
@@ -78,7 +79,7 @@ HAVING (INEER.P_ID = @P_ID) and INEER.CompID = @CompID  and INEER.BranchID = @Br
             sqlCon.Dispose()
         End Try
 
-        ' On any failure this is the table as it stood, possibly empty.
+        ' Any failure is raised to the caller, so this is the filled table.
         Return dt
     End Function
 
