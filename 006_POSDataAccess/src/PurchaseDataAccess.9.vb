@@ -60,12 +60,12 @@ Partial Public Class PurchaseDataAccess
     ''' Errors are swallowed.
     ''' </summary>
     Public Shared Sub UdapteValuep(ByVal No, ByVal CompID, ByVal BranchID)
+        Dim oSqlConnection1 As New SqlConnection(ConStr)
         Try
-            Dim oSqlConnection1 As New SqlConnection(ConStr)
-            ' Uses the shared command rather than a new one, so it relies on an earlier call
-            ' having created it.
+            ' Stores a fresh command in the shared field and runs it on its own connection,
+            ' outside the shared transaction.
+            oSqlCommand = New SqlCommand
             oSqlCommand.Connection = oSqlConnection1
-            oSqlCommand.Transaction = tra
             oSqlCommand.CommandText = " UPDATE MasterPurchase SET Paid_Value = 
 (SELECT  SUM(SlavePurchase.Qty * SlavePurchase.Item_Cost) AS Expr1  FROM   SlavePurchase 
     INNER JOIN MasterPurchase ON SlavePurchase.Purchase_No = MasterPurchase.Purchase_No 
@@ -86,6 +86,7 @@ and MasterPurchase.Branch_No = @BranchID  and  MasterPurchase.Company_No = @Comp
         Catch ex As Exception
         Finally
             oSqlCommand.Dispose()
+            oSqlConnection1.Dispose()
         End Try
 
     End Sub
@@ -205,6 +206,7 @@ and  CompID=@CompID  and BranchID = @BranchID "
         Try
             Cn.Open()
             Dim BackQty As Integer = cmd.ExecuteNonQuery
+            Return BackQty
         Catch ex As Exception
         Finally
             If Cn.State = ConnectionState.Open Then Cn.Close()
@@ -358,6 +360,8 @@ and (MasterPurchase.Purchase_Status_No =1)  ORDER BY Purchase_No"
             End Using
         Catch ex As Exception
             Return Nothing
+        Finally
+            oSqlConnection.Dispose()
         End Try
     End Function
 
@@ -425,6 +429,8 @@ and (MasterPurchase.Purchase_Status_No =1)  ORDER BY Purchase_No"
         Catch ex As Exception
             Debug.Print(ex.Message)
             Return False
+        Finally
+            oSqlConnection.Dispose()
         End Try
     End Function
 
@@ -477,9 +483,11 @@ Tax_Per, serial, Products_Desc, Service_Per, Sub_Cat_ID, Sell_Price, IndexRow, E
                 Return True
             End Using
         Catch ex As Exception
-            tra.Rollback()
+            If tra IsNot Nothing AndAlso tra.Connection Is oSqlConnection Then tra.Rollback()
             Debug.Print(ex.Message)
             Return False
+        Finally
+            oSqlConnection.Dispose()
         End Try
     End Function
 
