@@ -44,7 +44,7 @@ Public Class QueryingAboutCarDataAccess
                                     " FROM         MasterInvoice INNER JOIN " &
                                                         " Users ON MasterInvoice.Cashier_No = Users.Users_ID INNER JOIN " &
                                                          " Customers ON MasterInvoice.Customer_No = Customers.Cust_ID FULL OUTER JOIN " &
-                                                         " SlaveInv ON MasterInvoice.Invoice_No = SlaveInv.Inv_No WHERE     (MasterInvoice.Sell_Time >= @Start_Sell_Time) AND " &
+                                                         " SlaveInv ON MasterInvoice.Invoice_No = SlaveInv.Inv_No AND MasterInvoice.point_No = SlaveInv.POSNo WHERE     (MasterInvoice.Sell_Time >= @Start_Sell_Time) AND " &
                                                       "(MasterInvoice.Sell_Time <= @End_Sell_Time)"
 
 
@@ -66,7 +66,7 @@ Public Class QueryingAboutCarDataAccess
 
 
         ' -1 or DBNull means any payment type.
-        If payment_type_No <> -1 AndAlso Not payment_type_No.Equals(DBNull.Value) Then
+        If Not payment_type_No.Equals(DBNull.Value) AndAlso payment_type_No <> -1 Then
 
 
             If payment_type_No <> PaymentsTypes.Tax_Free Then
@@ -265,7 +265,7 @@ Public Class QueryingAboutCarDataAccess
         End If
 
 
-        If payment_type_No <> -1 AndAlso Not payment_type_No.Equals(DBNull.Value) Then
+        If Not payment_type_No.Equals(DBNull.Value) AndAlso payment_type_No <> -1 Then
 
 
             If payment_type_No <> PaymentsTypes.Tax_Free Then
@@ -354,7 +354,7 @@ Public Class QueryingAboutCarDataAccess
             cmd.Parameters.AddWithValue("@End_Sell_Time", Convert.ToDateTime(EndDate & " 23:59:59"))
         End If
 
-        If payment_type_No <> -1 AndAlso Not payment_type_No.Equals(DBNull.Value) Then
+        If Not payment_type_No.Equals(DBNull.Value) AndAlso payment_type_No <> -1 Then
 
             If payment_type_No <> PaymentsTypes.Tax_Free Then
                 sSQL = sSQL & " AND (MasterInvoice.payment_type_No = @payment_type_No) "
