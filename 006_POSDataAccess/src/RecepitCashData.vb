@@ -71,12 +71,13 @@ Public Class RecepitCashData
         cmd.Parameters.AddWithValue("@ReceiptDescription", ReceiptDescription)
         cmd.Parameters.AddWithValue("@ReceiptManager", ReceiptManager)
         cmd.Parameters.AddWithValue("@CashInBox", CashInBox)
-        ' Exceptions are discarded, and an unmatched ReceiptNo changes nothing. Either way the
-        ' caller gets no signal.
+        ' Exceptions reach the caller. An unmatched ReceiptNo changes nothing and gives no
+        ' signal.
         Try
             con.Open()
             cmd.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         Finally
             If con.State = ConnectionState.Open Then
                 con.Close()
@@ -89,13 +90,14 @@ Public Class RecepitCashData
         Dim cmd As New SqlCommand
         cmd.Connection = con
         cmd.CommandType = CommandType.Text
-        ' Removes every row carrying this ReceiptNo. Failure or no match ends silently.
+        ' Removes every row carrying this ReceiptNo. Failure reaches the caller; no match ends silently.
         cmd.CommandText = "DELETE ReceiptsCash WHERE ReceiptNo = @ReceiptNo "
         cmd.Parameters.AddWithValue("@ReceiptNo", ReceiptNo)
         Try
             con.Open()
             cmd.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         Finally
             If con.State = ConnectionState.Open Then
                 con.Close()
@@ -156,12 +158,13 @@ Public Class RecepitCashData
         Try
             con.Open()
             cmd.ExecuteScalar()
-            ' A DBNull output cannot convert to Integer. That exception, like any other, makes the
-            ' function fall through and return 0.
+            ' A DBNull output cannot convert to Integer. That exception, like any other, reaches
+            ' the caller.
             ReceiptNo = cmd.Parameters("@ReceiptNo").Value
 
             Return ReceiptNo
         Catch ex As Exception
+            Throw
 
         Finally
             If con.State = ConnectionState.Open Then
@@ -329,11 +332,12 @@ Public Class RecepitCashData
         cmd.Parameters.AddWithValue("@ReceiptValue", ReceiptValue)
         cmd.Parameters.AddWithValue("@CashInBox", CashInBox)
         cmd.Parameters.AddWithValue("@ReceiptNo", ReceiptNo)
-        ' Exceptions are discarded, so failure is not reported.
+        ' Exceptions reach the caller, so failure is reported.
         Try
             con.Open()
             cmd.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         Finally
             If con.State = ConnectionState.Open Then
                 con.Close()
@@ -351,7 +355,7 @@ Public Class RecepitCashData
 
         cmd.Connection = con
         cmd.CommandType = CommandType.Text
-        cmd.CommandText = "SELECT  @Date = ReceiptDate   FROM  ReceiptsCash GROUP BY ReceiptDate, ReceiptNo HAVING      (ReceiptNo = MAX(ReceiptNo))"
+        cmd.CommandText = "SELECT TOP(1) @Date = ReceiptDate   FROM  ReceiptsCash ORDER BY ReceiptNo DESC"
         cmd.Parameters.AddWithValue("@Date", Date1)
         cmd.Parameters("@Date").Direction = ParameterDirection.Output
         Try
@@ -415,7 +419,7 @@ Public Class RecepitCashData
         cmd.Connection = con
         cmd.CommandType = CommandType.Text
         ' Only ReceiptDescription changes. DiffVal, values and totals are left as they are, and
-        ' errors are discarded.
+        ' errors reach the caller.
         cmd.CommandText = "UPDATE   ReceiptsCash SET ReceiptDescription = @ReceiptDescription   WHERE ReceiptNo = @ReceiptNo "
         cmd.Parameters.AddWithValue("@ReceiptNo", ReceiptNo)
         cmd.Parameters.AddWithValue("@ReceiptDescription", ReceiptDescription)
@@ -423,6 +427,7 @@ Public Class RecepitCashData
             con.Open()
             cmd.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         Finally
             If con.State = ConnectionState.Open Then
                 con.Close()
