@@ -51,6 +51,7 @@ Public Class RegionData
             CmdObj.ExecuteNonQuery()
             ReturnValue = CmdObj.Parameters.Item("ReturnValue").Value
         Catch ex As Exception
+            ReturnValue = -1
         Finally
             If ConObj.State = ConnectionState.Open Then
                 ConObj.Close()
@@ -121,6 +122,7 @@ Public Class RegionData
             CmdObj.ExecuteNonQuery()
             ReturnValue = CmdObj.Parameters.Item("ReturnValue").Value
         Catch ex As Exception
+            Throw
         Finally
             If ConObj.State = ConnectionState.Open Then
                 ConObj.Close()
@@ -148,6 +150,7 @@ Public Class RegionData
             CmdObj.ExecuteNonQuery()
 
         Catch ex As Exception
+            Throw
         Finally
             If ConObj.State = ConnectionState.Open Then
                 ConObj.Close()
@@ -249,7 +252,9 @@ Public Class RegionData
             CmdObj.ExecuteScalar()
             ID = CmdObj.Parameters("@ID").Value
             GetMaxRegiontNo = ID
+        Catch ex As InvalidCastException
         Catch ex As Exception
+            Throw
         Finally
             If ConObj.State = ConnectionState.Open Then ConObj.Close()
         End Try
@@ -372,6 +377,7 @@ Public Class RegionData
             CmdObj.ExecuteNonQuery()
             ReturnValue = CmdObj.Parameters.Item("ReturnValue").Value
         Catch ex As Exception
+            Throw
         Finally
             If ConObj.State = ConnectionState.Open Then
                 ConObj.Close()
@@ -419,6 +425,7 @@ Public Class RegionData
             CmdObj.ExecuteNonQuery()
             ReturnValue = CmdObj.Parameters.Item("ReturnValue").Value
         Catch ex As Exception
+            Throw
         Finally
             If ConObj.State = ConnectionState.Open Then
                 ConObj.Close()
@@ -442,6 +449,7 @@ Public Class RegionData
             ConObj.Open()
             CmdObj.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         Finally
             If ConObj.State = ConnectionState.Open Then
                 ConObj.Close()
