@@ -12,7 +12,7 @@ Public Class RelatedMaterialOfProductDataAcces
         Dim cmd As New SqlCommand
         Dim done As Boolean = False
         cmd.Connection = conn
-        cmd.CommandText = " UPDATE Products Set P_Cost = P_Cost + (SELECT ISNULL(P_Cost,0) FROM Products WHERE P_Id = @Barcod_Altrat) * @Quntity" & vbCrLf &
+        cmd.CommandText = " UPDATE Products Set P_Cost = P_Cost + ISNULL((SELECT P_Cost FROM Products WHERE P_Id = @Barcod_Altrat),0) * @Quntity" & vbCrLf &
 "WHERE (P_Id = @P_Barcod) and CompID = @CompID and  BranchID = @BranchID" & vbCrLf &
 "INSERT INTO Altratv_item_of_prodact  (P_Barcod, Barcod_Altrat, Quntity, Sub_Cat_ID,CompID,BranchID) VALUES     (@P_Barcod,@Barcod_Altrat,@Quntity, @Sub_Cat_ID,@CompID,@BranchID)"
         cmd.Parameters.AddWithValue("@P_Barcod", P_Barcod)
