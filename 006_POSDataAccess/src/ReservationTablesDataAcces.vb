@@ -47,7 +47,7 @@ Public Class ReservationTablesDataAcces
             End If
             con.Close()
         Finally
-
+            con.Close()
         End Try
 
     End Function
@@ -72,8 +72,8 @@ Public Class ReservationTablesDataAcces
     ''' <summary>
     ''' R_IsUsed True stamps R_StartTime with the local clock. A C_ID of "-1" is stored as NULL, and
     ''' a non-numeric C_ID makes CDbl throw. R_TimeOfReservation -1 leaves R_EndTime NULL; 90 at
-    ''' 14:00 gives 15:30. False clears the start, end and customer columns. There is no Try, so
-    ''' errors reach the caller.
+    ''' 14:00 gives 15:30. False clears the start, end and customer columns. Errors reach the
+    ''' caller.
     ''' </summary>
     Public Shared Function Update_ReservationTableData(ByVal R_ID As String, ByVal R_TimeOfReservation As Integer, ByVal R_IsUsed As Boolean, ByVal C_Name As String, ByVal C_ID As String) As Boolean
         Dim dt As New DataTable
@@ -106,11 +106,14 @@ Public Class ReservationTablesDataAcces
             cmd.Parameters.AddWithValue("@R_EndTime", DBNull.Value)
         End If
 
-        con.Open()
-        cmd.ExecuteNonQuery()
-        Doing = True
-        con.Close()
-        con.Close()
+        Try
+            con.Open()
+            cmd.ExecuteNonQuery()
+            Doing = True
+            con.Close()
+        Finally
+            con.Close()
+        End Try
 
         Update_ReservationTableData = Doing
     End Function
@@ -180,10 +183,9 @@ Public Class ReservationTablesDataAcces
         Dim adp As New SqlDataAdapter
         cmd.Connection = con
         ' End times are written from the application clock but compared here against the server's
-        ' NOW(). The difference is a datetime counted from 1900-01-01. Style 13 renders it as "01
-        ' Jan 1900 01:25:30:000", and characters 16-17 are the minutes. Whole hours are dropped: 1
-        ' h 25 min yields the string "25".
-        cmd.CommandText = " SELECT   R_IsConnectedToPort,  R_ID, R_Name, R_EndTime, R_CodeOpenTable, R_CodeCloseTable, R_TableNumber, SUBSTRING(CONVERT(varchar(20), R_EndTime - { fn NOW() }, 13), 16, 2)  AS RemaederMinutes  FROM TableReservation  WHERE     (R_IsPerHour = 1) AND (R_EndTime IS NOT NULL) AND (R_IsAvailable = 1)"
+        ' NOW(). RemaederMinutes is the total number of minutes left, as text, and is negative once
+        ' the end time has passed: 1 h 25 min yields the string "85".
+        cmd.CommandText = " SELECT   R_IsConnectedToPort,  R_ID, R_Name, R_EndTime, R_CodeOpenTable, R_CodeCloseTable, R_TableNumber, CONVERT(varchar(20), DATEDIFF(minute, { fn NOW() }, R_EndTime))  AS RemaederMinutes  FROM TableReservation  WHERE     (R_IsPerHour = 1) AND (R_EndTime IS NOT NULL) AND (R_IsAvailable = 1)"
         adp.SelectCommand = cmd
         adp.Fill(dt)
         Return dt
