@@ -1217,8 +1217,8 @@ ORDER BY F_ID;
                                         " and Products.BranchID = SubCategories.BranchID  " & _
                               " INNER JOIN " & _
                               " MainCategories ON Products.P_Cat_No  = MainCategories.Cat_ID" +
-                             " and Products.CompID = SubCategories.CompID " & Environment.NewLine & _
-                                        " and Products.BranchID = SubCategories.BranchID"
+                             " and Products.CompID = MainCategories.CompID " & Environment.NewLine & _
+                                        " and Products.BranchID = MainCategories.BranchID"
             Else
                 bSearchCommand = "SELECT Products.P_ADesc + ' /  ' + SubCategories.Sub_Cat_ADesc " & _
                                         " As P_ADesc, Products.P_Price3 * (1 +  Tax.Tax_Value / 100) AS P_Price3,MainCategories.Cat_ADesc As Categories " & _
@@ -1983,6 +1983,9 @@ ORDER BY F_ID;
             End Try
 
         Catch ex As Exception
+        Finally
+            oSqlConnection.Dispose()
+            oSqlConnectionServer.Dispose()
         End Try
         Return 1
     End Function
@@ -2069,6 +2072,9 @@ ORDER BY F_ID;
             End Try
 
         Catch ex As Exception
+        Finally
+            oSqlConnection.Dispose()
+            oSqlConnectionServer.Dispose()
         End Try
         Return 1
     End Function
@@ -2125,6 +2131,8 @@ ORDER BY F_ID;
                 result = ""
 
             End Try
+        Finally
+            tcp.Close()
         End Try
         Return result
 
@@ -2169,6 +2177,8 @@ ORDER BY F_ID;
             Catch exc As Exception
                 result = ""
             End Try
+        Finally
+            tcp.Close()
         End Try
         Return result
 
@@ -2303,6 +2313,8 @@ ORDER BY F_ID;
             oSqlDataAdapter.Fill(dtSelect)
             Return dtSelect.Rows(0).Item("CompNote").ToString
         Catch
+        Finally
+            oSqlConnection.Dispose()
         End Try
     End Function
     Public Shared Function GetBrunchCompNote(Optional BrunchNo As Integer = 0) As DataTable
@@ -2351,6 +2363,8 @@ ORDER BY F_ID;
             oSqlDataAdapter.Fill(dtSelect)
             Return dtSelect.Rows(0).Item("PWDBtnSplit").ToString
         Catch
+        Finally
+            oSqlConnection.Dispose()
         End Try
     End Function
     ''' <summary>
@@ -2375,7 +2389,7 @@ ORDER BY F_ID;
             scm.Parameters.AddWithValue("@PayID", DtMultiPayment.Rows(i).Item("PayID"))
             scm.Parameters.AddWithValue("@Inv_No", Inv_No)
             scm.Parameters.AddWithValue("@Point_No", OPointNo)
-            scm.Parameters.AddWithValue("@CompID", 1)
+            scm.Parameters.AddWithValue("@CompID", CompID)
             scm.Parameters.AddWithValue("@BranchID", OBranchNo)
             scm.Parameters.AddWithValue("@Payment_Type", DtMultiPayment.Rows(i).Item("PaymentType"))
             scm.Parameters.AddWithValue("@Payment_Value", DtMultiPayment.Rows(i).Item("PayValue"))
@@ -2387,13 +2401,15 @@ ORDER BY F_ID;
                 If oSqlConnection.State = ConnectionState.Open Then oSqlConnection.Close()
                 bIsAddNewPaymentsComplete = False
                 Return bIsAddNewPaymentsComplete
+            Finally
+                oSqlConnection.Dispose()
             End Try
         Next
         Return bIsAddNewPaymentsComplete
     End Function
     ''' <summary>
-    ''' Deletes the invoice's split-payment rows with PayID 8. It returns 1 whenever no exception is
-    ''' raised, even if nothing was deleted.
+    ''' Deletes the invoice's split-payment rows. It returns 1 whenever no exception is raised,
+    ''' even if nothing was deleted.
     ''' </summary>
     Public Shared Function DeleteMultiPayment(InvNo, CompID, BranchID) As Integer
         Dim oSqlConnection As New SqlConnection(ConStr)
@@ -2406,7 +2422,7 @@ ORDER BY F_ID;
                 oSqlConnection.Open()
             End If
             oSqlCommand.Connection = oSqlConnection
-            oSqlCommand.CommandText = "delete from MixPayments where Inv_No=@InvNo and PayID=8 " + _
+            oSqlCommand.CommandText = "delete from MixPayment where Inv_No=@InvNo " + _
                 " and CompID=@CompID " & _
                              " and BranchID=@BranchID "
             oSqlCommand.Parameters.AddWithValue("@InvNo", InvNo)
@@ -2729,7 +2745,7 @@ ORDER BY F_ID;
             oSqlCommand.Connection = oSqlConnection
 
             oSqlCommand.CommandText = " delete from Tbl_InvNotTrans " & _
-        " SELECT   " & _
+        " SELECT * " & _
         " FROM         dbo.Tbl_InvNotTrans INNER JOIN " & _
         " dbo.Test_Sales_View ON dbo.Tbl_InvNotTrans.Inv_No = dbo.Test_Sales_View.receipt_number "
             oSqlDataAdapter.SelectCommand = oSqlCommand
@@ -3001,8 +3017,8 @@ ORDER BY F_ID;
         Return dt1
     End Function
     ''' <summary>
-    ''' Posts a card transaction as a form-encoded body and returns the raw response text. Values
-    ''' are concatenated into the body as given. _amount is converted to Decimal when assigned, so
+    ''' Posts a card transaction as a form-encoded body and returns the raw response text. Caller
+    ''' values are URL-encoded into the body. _amount is converted to Decimal when assigned, so
     ''' non-numeric text throws before any request is made.
     ''' </summary>
     Public Shared Function POSTPayment(ByVal _firstname As String,
@@ -3031,15 +3047,14 @@ ORDER BY F_ID;
         Dim result As String = ""
         Dim myObj = reqest
 
-        Dim bytes = "security_key=" & myObj.security_key & "&firstname=" & myObj.firstname & "&lastname=" & myObj.lastname & "&address1=" & myObj.address1 & "&city=" & myObj.city & "&state=" & myObj.state &
-            "&zip=" & myObj.zip & "&payment=" & myObj.payment & "&type=" & myObj.type & "&amount=" & myObj.amount & "&ccnumber=" & myObj.ccnumber & "&ccexp=" & myObj.ccexp
+        Dim bytes = "security_key=" & WebUtility.UrlEncode(myObj.security_key) & "&firstname=" & WebUtility.UrlEncode(myObj.firstname) & "&lastname=" & WebUtility.UrlEncode(myObj.lastname) & "&address1=" & myObj.address1 & "&city=" & myObj.city & "&state=" & myObj.state &
+            "&zip=" & WebUtility.UrlEncode(myObj.zip) & "&payment=" & WebUtility.UrlEncode(myObj.payment) & "&type=" & WebUtility.UrlEncode(myObj.type) & "&amount=" & myObj.amount & "&ccnumber=" & WebUtility.UrlEncode(myObj.ccnumber) & "&ccexp=" & WebUtility.UrlEncode(myObj.ccexp)
         myObj = Nothing
 
         Dim req As Net.HttpWebRequest = System.Net.WebRequest.Create("https://secure.networkmerchants.com/api/transact.php")
         req.Method = "POST"
-        ' ContentLength is the character count of the body, which equals its byte count only while
-        ' every character is single-byte.
-        req.ContentLength = bytes.Length
+        ' ContentLength is the UTF-8 byte count of the body, the encoding the writer uses.
+        req.ContentLength = System.Text.Encoding.UTF8.GetByteCount(bytes)
         req.ContentType = "application/x-www-form-urlencoded"
 
         Dim wr As StreamWriter
@@ -3051,7 +3066,7 @@ ORDER BY F_ID;
 
             WriteOnLogFile(ex.Message)
         Finally
-            wr.Close()
+            If wr IsNot Nothing Then wr.Close()
             ' The response is read in Finally, so it is read even after a failed write. An HTTP
             ' error there is not caught.
             Dim response As Net.HttpWebResponse = req.GetResponse
@@ -3300,7 +3315,7 @@ ORDER BY F_ID;
             oSqlCommand.Parameters.AddWithValue("@IAD", IAD)
             oSqlCommand.Parameters.AddWithValue("@TSI", TSI)
             oSqlCommand.Parameters.AddWithValue("@ARC", ARC)
-            oSqlCommand.Parameters.AddWithValue("@Signature", "ccc")
+            oSqlCommand.Parameters.AddWithValue("@Signature", Signatur)
             oSqlCommand.Parameters.AddWithValue("@Zip", Zip)
             oSqlCommand.Parameters.AddWithValue("@cvv", cvv)
             oSqlCommand.Parameters.AddWithValue("@BillingAdress", BillingAdress)
@@ -3310,6 +3325,7 @@ ORDER BY F_ID;
             MsgBox(ex.Message)
         End Try
         oSqlCommand.Dispose()
+        oSqlConnection.Dispose()
 
         Return Status
     End Function
