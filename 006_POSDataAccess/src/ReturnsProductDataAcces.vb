@@ -110,8 +110,8 @@ Public Class ReturnsProductDataAcces
 
         Try
             oCon.Open()
-            ' On an empty table MAX returns NULL, so the result is 0. A failed query also leaves
-            ' 0.
+            ' On an empty table MAX returns NULL, so the result is 0. A failed query raises its
+            ' error to the caller.
             If IsDBNull(cmd.ExecuteScalar()) Then
                 ret = 0
             Else
@@ -119,6 +119,7 @@ Public Class ReturnsProductDataAcces
             End If
 
         Catch
+            Throw
 
         Finally
             oCon.Close()
@@ -196,7 +197,7 @@ Public Class ReturnsProductDataAcces
         Try
 
             dir = "SELECT * FROM MasterReturnsProduct WHERE Master_No = @InvoiceId"
-            Using Cmdop = New SqlCommand(dir, oCon)
+            Using conn = oCon, Cmdop = New SqlCommand(dir, oCon)
                 Cmdop.Parameters.AddWithValue("@InvoiceId", InvoiceId)
 
                 oCon.Open()
@@ -232,7 +233,7 @@ Public Class ReturnsProductDataAcces
         Try
 
             dir = "SELECT * FROM SlaveReturnsProduct WHERE Slave_No = @InvoiceId"
-            Using Cmdop = New SqlCommand(dir, oCon)
+            Using conn = oCon, Cmdop = New SqlCommand(dir, oCon)
                 Cmdop.Parameters.AddWithValue("@InvoiceId", invoiceId)
 
                 oCon.Open()
