@@ -70,7 +70,9 @@ Public Class SalesCardData
         Try
             db.Open()
             cmd.ExecuteNonQuery()
+            DeleteCard = 1
         Catch ex As Exception
+            DeleteCard = 0
         Finally
             If db.State = ConnectionState.Open Then db.Close()
         End Try
