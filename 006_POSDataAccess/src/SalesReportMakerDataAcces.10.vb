@@ -77,7 +77,7 @@ Partial Public Class SalesReportMakerDataAcces
         End If
 
         ' ProductID is matched against Item_Barcode. A Nothing value adds no filter.
-        If ProductID <> -1 And ProductID IsNot Nothing Then
+        If ProductID IsNot Nothing AndAlso ProductID.ToString <> "-1" Then
             sqlcmd.CommandText = sqlcmd.CommandText & " AND" & "(SlaveReturnsProduct.Item_Barcode =@ProductID)"
             sqlcmd.Parameters.AddWithValue("@ProductID", ProductID)
         End If
@@ -124,7 +124,7 @@ Partial Public Class SalesReportMakerDataAcces
 
             End If
         Catch ex As Exception
-
+            Throw
         Finally
             ' This runs on success and on error, so the connection is always released; closing it
             ' also ends the open reader.
@@ -216,20 +216,20 @@ Partial Public Class SalesReportMakerDataAcces
     End Function
 
     ''' <summary>
-    ''' Like GetCriditReturn, but bounds Master_No, the return's own number, by Inv1 and Inv2
-    ''' instead of ReferanceInvoiceNo as the main query does. StarTime, EndTime and the ByRef totals
+    ''' Like GetCriditReturn, but bounds ReferanceInvoiceNo by Inv1 and Inv2, as the main query
+    ''' does. StarTime, EndTime and the ByRef totals
     ''' are not used.
     ''' </summary>
     Public Shared Function GetCriditReturnBtweenInv(Inv1, Inv2, StarTime, EndTime, ByRef TotalRetuensProfit, ByRef TotalReturnsValue, ByRef TotalReturnsValueWithTax, ByRef TotalReturnCost, CashierID, WithTax, SalePriceType, Optional StoreNo = -1) As Double
         Dim sqlcon As New SqlConnection(ConStr)
         Dim sqlcmd As New SqlCommand
         If WithTax = False Then
-            sqlcmd.CommandText = "SELECT     SUM((((SlaveReturnsProduct.Qty * SlaveReturnsProduct.Sell_Price) * (1 + SlaveReturnsProduct.Service_Per)) * (1 + SlaveReturnsProduct.Tax_Per))   * (1 - SlaveReturnsProduct.Discount_Per)) - SUM(SlaveReturnsProduct.Item_Cost * SlaveReturnsProduct.Qty) AS TotalRetuensProfit    FROM         MasterReturnsProduct INNER JOIN  SlaveReturnsProduct ON MasterReturnsProduct.Master_No = SlaveReturnsProduct.Slave_No  WHERE     (MasterReturnsProduct.Master_No >= @Inv1) AND (MasterReturnsProduct.Master_No <= @Inv2) AND ( PayType =7 )"
+            sqlcmd.CommandText = "SELECT     SUM((((SlaveReturnsProduct.Qty * SlaveReturnsProduct.Sell_Price) * (1 + SlaveReturnsProduct.Service_Per)) * (1 + SlaveReturnsProduct.Tax_Per))   * (1 - SlaveReturnsProduct.Discount_Per)) - SUM(SlaveReturnsProduct.Item_Cost * SlaveReturnsProduct.Qty) AS TotalRetuensProfit    FROM         MasterReturnsProduct INNER JOIN  SlaveReturnsProduct ON MasterReturnsProduct.Master_No = SlaveReturnsProduct.Slave_No  WHERE     (MasterReturnsProduct.ReferanceInvoiceNo >= @Inv1) AND (MasterReturnsProduct.ReferanceInvoiceNo <= @Inv2) AND ( PayType =7 )"
         Else
             If SalePriceType = 1 Then
-                sqlcmd.CommandText = "SELECT     SUM((((SlaveReturnsProduct.Qty * SlaveReturnsProduct.Sell_Price) * (1 + SlaveReturnsProduct.Service_Per)) * (1 + SlaveReturnsProduct.Tax_Per))   * (1 - SlaveReturnsProduct.Discount_Per)) - SUM(SlaveReturnsProduct.Item_Cost * SlaveReturnsProduct.Qty) AS TotalRetuensProfit    FROM         MasterReturnsProduct INNER JOIN  SlaveReturnsProduct ON MasterReturnsProduct.Master_No = SlaveReturnsProduct.Slave_No  WHERE     (MasterReturnsProduct.Master_No >= @Inv1) AND (MasterReturnsProduct.Master_No <= @Inv2) AND ( PayType =7 ) "
+                sqlcmd.CommandText = "SELECT     SUM((((SlaveReturnsProduct.Qty * SlaveReturnsProduct.Sell_Price) * (1 + SlaveReturnsProduct.Service_Per)) * (1 + SlaveReturnsProduct.Tax_Per))   * (1 - SlaveReturnsProduct.Discount_Per)) - SUM(SlaveReturnsProduct.Item_Cost * SlaveReturnsProduct.Qty) AS TotalRetuensProfit    FROM         MasterReturnsProduct INNER JOIN  SlaveReturnsProduct ON MasterReturnsProduct.Master_No = SlaveReturnsProduct.Slave_No  WHERE     (MasterReturnsProduct.ReferanceInvoiceNo >= @Inv1) AND (MasterReturnsProduct.ReferanceInvoiceNo <= @Inv2) AND ( PayType =7 ) "
             Else
-                sqlcmd.CommandText = "SELECT     SUM((((SlaveReturnsProduct.Qty * SlaveReturnsProduct.Sell_Price) * (1 + SlaveReturnsProduct.Service_Per)) )   * (1 - SlaveReturnsProduct.Discount_Per)) - SUM(SlaveReturnsProduct.Item_Cost * SlaveReturnsProduct.Qty * (1 + SlaveReturnsProduct.Tax_Per)) AS TotalRetuensProfit   FROM         MasterReturnsProduct INNER JOIN  SlaveReturnsProduct ON MasterReturnsProduct.Master_No = SlaveReturnsProduct.Slave_No  WHERE     (MasterReturnsProduct.Master_No >= @Inv1) AND (MasterReturnsProduct.Master_No <= @Inv2) AND ( PayType = 7) "
+                sqlcmd.CommandText = "SELECT     SUM((((SlaveReturnsProduct.Qty * SlaveReturnsProduct.Sell_Price) * (1 + SlaveReturnsProduct.Service_Per)) )   * (1 - SlaveReturnsProduct.Discount_Per)) - SUM(SlaveReturnsProduct.Item_Cost * SlaveReturnsProduct.Qty * (1 + SlaveReturnsProduct.Tax_Per)) AS TotalRetuensProfit   FROM         MasterReturnsProduct INNER JOIN  SlaveReturnsProduct ON MasterReturnsProduct.Master_No = SlaveReturnsProduct.Slave_No  WHERE     (MasterReturnsProduct.ReferanceInvoiceNo >= @Inv1) AND (MasterReturnsProduct.ReferanceInvoiceNo <= @Inv2) AND ( PayType = 7) "
             End If
         End If
 
