@@ -206,8 +206,8 @@ and srp.BranchNo =@BranchID
                              & "SlaveReturnsProduct.Ptoducts_Desc, Company_Informations.Comp_Logo, " _
                              & "CONVERT(nvarchar(15), MasterReturnsProduct.Return_Time, 8) AS Return_Time " _
                              & " FROM         Users INNER JOIN " _
-                             & " MasterReturnsProduct ON MasterReturnsProduct.Cashier_No = Users.Users_ID INNER JOIN " _
-                             & " SlaveReturnsProduct ON MasterReturnsProduct.Master_No = SlaveReturnsProduct.Slave_No INNER JOIN " _
+                             & " MasterReturnsProduct ON MasterReturnsProduct.Cashier_No = Users.Users_ID AND Users.CompID = MasterReturnsProduct.Company_No AND Users.BranchID = MasterReturnsProduct.Branch_No INNER JOIN " _
+                             & " SlaveReturnsProduct ON MasterReturnsProduct.Master_No = SlaveReturnsProduct.Slave_No AND MasterReturnsProduct.point_No = SlaveReturnsProduct.PosNo AND SlaveReturnsProduct.BranchNo = MasterReturnsProduct.Branch_No INNER JOIN " _
                              & " Company_Informations ON MasterReturnsProduct.Company_No = Company_Informations.Comp_ID " _
                              & " WHERE     (MasterReturnsProduct.Return_Time >= @Start_Sell_Time) AND (MasterReturnsProduct.Return_Time <= @End_Sell_Time) "
         ' A ":" time means a blank time, handled the same way as in dtAllMasterReturnProducts.
@@ -268,7 +268,7 @@ and srp.BranchNo =@BranchID
                                                  "(SlaveInv.Qty / CASE ISNULL(SlaveInv.OfferQty, 0) WHEN 0 THEN 1 ELSE SlaveInv.OfferQty " &
                                                  "END)) END) * ISNULL(SlaveInv.OfferPrice, 0)) / (SlaveInv.Tax_Per + 1)) * " &
                                                  "(1 + SlaveInv.Service_Per)) * (1 - SlaveInv.Discount_Per)) * (1 + SlaveInv.Tax_Per)) " &
-                                                 "- (SELECT ISNULL(SUM(SlaveReturnsProduct.Qty *(1- SlaveReturnsProduct.Discount_Per)*(1+SlaveReturnsProduct.Tax_Per )* SlaveReturnsProduct.Sell_Price) ,0)" &
+                                                 "- (SELECT ISNULL(SUM(SlaveReturnsProduct.Qty *(1- SlaveReturnsProduct.Discount_Per)*(1+SlaveReturnsProduct.Tax_Per )*(1+SlaveReturnsProduct.Service_Per)* SlaveReturnsProduct.Sell_Price) ,0)" &
                                                  "FROM  MasterReturnsProduct INNER JOIN SlaveReturnsProduct ON MasterReturnsProduct.Master_No " &
                                                   " = SlaveReturnsProduct.Slave_No AND MasterReturnsProduct.Master_No " &
                                                  " =  SlaveReturnsProduct.Slave_No  AND MasterReturnsProduct.point_No = SlaveReturnsProduct.POSNo AND MasterReturnsProduct.point_No = SlaveReturnsProduct.POSNo AND " &
@@ -290,7 +290,7 @@ and srp.BranchNo =@BranchID
                                                  " ISNULL(SlaveInv.OfferPrice, 0)) / (SlaveInv.Tax_Per + 1)) * (1 + SlaveInv.Service_Per)) * " &
                                                  "(1 - SlaveInv.Discount_Per)) * (1 + SlaveInv.Tax_Per))" &
                                                  " - SUM(SlaveInv.Qty * SlaveInv.Item_Cost) - (SELECT" &
-                                                 " ISNULL(SUM(SlaveReturnsProduct.Qty *(1- SlaveReturnsProduct.Discount_Per)*(1+SlaveReturnsProduct.Tax_Per )*  SlaveReturnsProduct.Sell_Price) - SUM(SlaveReturnsProduct.Qty * SlaveReturnsProduct.Item_Cost),0)" &
+                                                 " ISNULL(SUM(SlaveReturnsProduct.Qty *(1- SlaveReturnsProduct.Discount_Per)*(1+SlaveReturnsProduct.Tax_Per )*(1+SlaveReturnsProduct.Service_Per)*  SlaveReturnsProduct.Sell_Price) - SUM(SlaveReturnsProduct.Qty * SlaveReturnsProduct.Item_Cost),0)" &
                                                  " FROM MasterReturnsProduct INNER JOIN SlaveReturnsProduct ON" &
                                                  " MasterReturnsProduct.Master_No " &
                                                  " = SlaveReturnsProduct.Slave_No AND MasterReturnsProduct.Master_No " &
