@@ -34,22 +34,22 @@ Partial Public Class SalesReportMakerDataAcces
         ' zero OfferQty into divisor 1 with zero bundles, so the division never hits zero.
         Dim SqlStr As String = " SELECT SlaveInv.Inv_No,SlaveInv.Sell_Price, Users.User_Full_Name, " _
             & "MasterInvoice.Sell_Date,MasterInvoice.point_No,MasterInvoice.Cashier_No, " _
-             & "(((((SlaveInv.Qty - ISNULL(SlaveInv.OfferQty, 0) * CONVERT(INT, SlaveInv.Qty / CASE ISNULL(SlaveInv.OfferQty, 0) WHEN 0 THEN 1 ELSE SlaveInv.OfferQty END)) * SlaveInv.Sell_Price " _
+             & "SUM((((((SlaveInv.Qty - ISNULL(SlaveInv.OfferQty, 0) * CONVERT(INT, SlaveInv.Qty / CASE ISNULL(SlaveInv.OfferQty, 0) WHEN 0 THEN 1 ELSE SlaveInv.OfferQty END)) * SlaveInv.Sell_Price " _
            & "+ ((CASE ISNULL(SlaveInv.OfferQty, 0) WHEN 0 THEN 0 ELSE CONVERT(INT, (SlaveInv.Qty / CASE ISNULL(SlaveInv.OfferQty, 0) WHEN 0 THEN 1 ELSE SlaveInv.OfferQty END)) END) * ISNULL(SlaveInv.OfferPrice, 0)) / (SlaveInv.Tax_Per + 1)) * (1 + SlaveInv.Service_Per)) " _
             & "* (1 - SlaveInv.Discount_Per))) " _
-            & "AS TotalSellPrice, " _
-             & "CASE tax_per WHEN 0.04 THEN ((((((SlaveInv.Qty - ISNULL(SlaveInv.OfferQty, 0) * CONVERT(INT, SlaveInv.Qty / CASE ISNULL(SlaveInv.OfferQty, 0) WHEN 0 THEN 1 ELSE SlaveInv.OfferQty END)) * SlaveInv.Sell_Price " _
+            & ") AS TotalSellPrice, " _
+             & "SUM(CASE tax_per WHEN 0.04 THEN ((((((SlaveInv.Qty - ISNULL(SlaveInv.OfferQty, 0) * CONVERT(INT, SlaveInv.Qty / CASE ISNULL(SlaveInv.OfferQty, 0) WHEN 0 THEN 1 ELSE SlaveInv.OfferQty END)) * SlaveInv.Sell_Price " _
              & "+ ((CASE ISNULL(SlaveInv.OfferQty, 0) WHEN 0 THEN 0 ELSE CONVERT(INT, (SlaveInv.Qty / CASE ISNULL(SlaveInv.OfferQty, 0) WHEN 0 THEN 1 ELSE SlaveInv.OfferQty END)) END) * ISNULL(SlaveInv.OfferPrice, 0)) / (SlaveInv.Tax_Per + 1)) * (1 + SlaveInv.Service_Per)) " _
-             & "* (1 - SlaveInv.Discount_Per))) * 0.04) ELSE 0 END AS 'Tax 4', " _
-            & "CASE tax_per WHEN 0.16 THEN ((((((SlaveInv.Qty - ISNULL(SlaveInv.OfferQty, 0) * CONVERT(INT, SlaveInv.Qty / CASE ISNULL(SlaveInv.OfferQty, 0) WHEN 0 THEN 1 ELSE SlaveInv.OfferQty END)) * SlaveInv.Sell_Price " _
+             & "* (1 - SlaveInv.Discount_Per))) * 0.04) ELSE 0 END) AS 'Tax 4', " _
+            & "SUM(CASE tax_per WHEN 0.16 THEN ((((((SlaveInv.Qty - ISNULL(SlaveInv.OfferQty, 0) * CONVERT(INT, SlaveInv.Qty / CASE ISNULL(SlaveInv.OfferQty, 0) WHEN 0 THEN 1 ELSE SlaveInv.OfferQty END)) * SlaveInv.Sell_Price " _
              & "+ ((CASE ISNULL(SlaveInv.OfferQty, 0) WHEN 0 THEN 0 ELSE CONVERT(INT, (SlaveInv.Qty / CASE ISNULL(SlaveInv.OfferQty, 0) WHEN 0 THEN 1 ELSE SlaveInv.OfferQty END)) END) * ISNULL(SlaveInv.OfferPrice, 0)) / (SlaveInv.Tax_Per + 1)) * (1 + SlaveInv.Service_Per)) " _
-             & "* (1 - SlaveInv.Discount_Per))) * 0.16) ELSE 0 END AS ' Tax 16', " _
-             & "CASE tax_per WHEN 0.08 THEN ((((((SlaveInv.Qty - ISNULL(SlaveInv.OfferQty, 0) * CONVERT(INT, SlaveInv.Qty / CASE ISNULL(SlaveInv.OfferQty, 0) WHEN 0 THEN 1 ELSE SlaveInv.OfferQty END)) * SlaveInv.Sell_Price " _
+             & "* (1 - SlaveInv.Discount_Per))) * 0.16) ELSE 0 END) AS ' Tax 16', " _
+             & "SUM(CASE tax_per WHEN 0.08 THEN ((((((SlaveInv.Qty - ISNULL(SlaveInv.OfferQty, 0) * CONVERT(INT, SlaveInv.Qty / CASE ISNULL(SlaveInv.OfferQty, 0) WHEN 0 THEN 1 ELSE SlaveInv.OfferQty END)) * SlaveInv.Sell_Price " _
              & "+ ((CASE ISNULL(SlaveInv.OfferQty, 0) WHEN 0 THEN 0 ELSE CONVERT(INT, (SlaveInv.Qty / CASE ISNULL(SlaveInv.OfferQty, 0) WHEN 0 THEN 1 ELSE SlaveInv.OfferQty END)) END) * ISNULL(SlaveInv.OfferPrice, 0)) / (SlaveInv.Tax_Per + 1)) * (1 + SlaveInv.Service_Per)) " _
-             & "* (1 - SlaveInv.Discount_Per))) * 0.08) ELSE 0 END AS ' Tax 8', " _
-             & "CASE tax_per WHEN 0 THEN ((((((SlaveInv.Qty - ISNULL(SlaveInv.OfferQty, 0) * CONVERT(INT, SlaveInv.Qty / CASE ISNULL(SlaveInv.OfferQty, 0) WHEN 0 THEN 1 ELSE SlaveInv.OfferQty END)) * SlaveInv.Sell_Price " _
+             & "* (1 - SlaveInv.Discount_Per))) * 0.08) ELSE 0 END) AS ' Tax 8', " _
+             & "SUM(CASE tax_per WHEN 0 THEN ((((((SlaveInv.Qty - ISNULL(SlaveInv.OfferQty, 0) * CONVERT(INT, SlaveInv.Qty / CASE ISNULL(SlaveInv.OfferQty, 0) WHEN 0 THEN 1 ELSE SlaveInv.OfferQty END)) * SlaveInv.Sell_Price " _
              & "+ ((CASE ISNULL(SlaveInv.OfferQty, 0) WHEN 0 THEN 0 ELSE CONVERT(INT, (SlaveInv.Qty / CASE ISNULL(SlaveInv.OfferQty, 0) WHEN 0 THEN 1 ELSE SlaveInv.OfferQty END)) END) * ISNULL(SlaveInv.OfferPrice, 0)) / (SlaveInv.Tax_Per + 1)) * (1 + SlaveInv.Service_Per)) " _
-             & "* (1 - SlaveInv.Discount_Per)))) ELSE 0 END AS ' Tax 0', " _
+             & "* (1 - SlaveInv.Discount_Per)))) ELSE 0 END) AS ' Tax 0', " _
               & "Company_Informations.Comp_AName, Company_Informations.Comp_ShortName, Company_Informations.Comp_Address, Company_Informations.Comp_Phone, Company_Informations.Tax_Number, " _
             & "Company_Informations.Tax_Date, Company_Informations.Start_WorkDate " _
             & "FROM SlaveInv INNER JOIN MasterInvoice ON SlaveInv.Inv_No = MasterInvoice.Invoice_No AND MasterInvoice.point_No = SlaveInv.POSNo INNER JOIN Users ON MasterInvoice.Cashier_No = Users.Users_ID INNER JOIN Company_Informations ON Company_Informations.Comp_ID = MasterInvoice.Company_No " _
@@ -63,9 +63,9 @@ Partial Public Class SalesReportMakerDataAcces
             cmd.Parameters.AddWithValue("@Capten_No", Capten_No)
         End If
 
-        ' Every column used in the SELECT list, including those inside the computed expressions,
-        ' must appear here or SQL Server rejects the query. Source lines that match in all of
-        ' these columns come out as a single row.
+        ' Every column used in the SELECT list outside the SUMs must appear here or SQL Server
+        ' rejects the query. Source lines that match in all of these columns come out as a
+        ' single row whose amounts are summed.
         SqlStr += " Group by Discount_Per,Service_Per,SlaveInv.Inv_No,SlaveInv.Sell_Price, Users.User_Full_Name, " _
                 & "MasterInvoice.Sell_Date,MasterInvoice.point_No,MasterInvoice.Cashier_No,SlaveInv.OfferQty,SlaveInv.Qty," _
                 & "SlaveInv.OfferPrice,SlaveInv.Sell_Price,SlaveInv.Tax_Per,Company_Informations.Comp_AName, Company_Informations.Comp_ShortName, Company_Informations.Comp_Address, Company_Informations.Comp_Phone, Company_Informations.Tax_Number, " _
@@ -99,7 +99,7 @@ Partial Public Class SalesReportMakerDataAcces
             ' explicit Open is needed.
             da.Fill(ds)
         Catch ex As Exception
-
+            Throw
         End Try
 
         cmd.Dispose()
