@@ -26,7 +26,7 @@ Partial Public Class SalesReportMakerDataAcces
             ' OfferQty divide by 1. Tax_Per, Service_Per and Discount_Per are fractions, so 0.15
             ' means 15 percent.
             sqlstring = "SELECT SUM (SlaveInv.Qty)AS Qty,SlaveInv.Item_Barcode,SlaveInv.OfferQty,SlaveInv.OfferPrice,SlaveInv.Sub_Cat_ID,MasterInvoice.Store_No,SlaveInv.Ptoducts_Desc, SubCategories.Sub_Cat_ADesc,SlaveInv.Item_Cost,SlaveInv.Tax_Per,SlaveInv.Service_Per,SlaveInv.Discount_Per, " &
-     "SlaveInv.Sell_Price * (1 - SlaveInv.Discount_Per) AS Sell_PriceAfterDiscount ,ISNULL(pro.P_current_Qnty,0) as Sell_Price " &
+     "SlaveInv.Sell_Price * (1 - SlaveInv.Discount_Per) AS Sell_PriceAfterDiscount ,ISNULL(pro.P_current_Qnty,0) as Sell_Price ,SlaveInv.Sell_Price AS Unit_Price " &
 " into #tbl  " &
 " FROM  SlaveInv INNER JOIN SubCategories ON SlaveInv.Sub_Cat_ID = SubCategories.Sub_Cat_ID INNER JOIN  MasterInvoice ON SlaveInv.Inv_No = MasterInvoice.Invoice_No AND MasterInvoice.point_No = SlaveInv.POSNo  " &
 "INNER JOIN Products Pro ON Pro .P_SubCat_No =  SubCategories.Sub_Cat_ID AND SlaveInv.Item_Barcode = Pro.P_Barcode  " &
@@ -34,13 +34,13 @@ Partial Public Class SalesReportMakerDataAcces
 " WHERE     (MasterInvoice.Sell_Time >=@Start_Sell_Time) AND (MasterInvoice.Sell_Time <= @End_Sell_Time) AND (MasterInvoice.Branch_No =@BranchNo or @BranchNo = -1)  " &
 "GROUP BY SlaveInv.Item_Barcode,Pro.P_Current_Qnty,Pro.P_EDesc,Pro.P_ADesc,Pro.P_ID,Cashier_No,SlaveInv.Ptoducts_Desc,SubCategories.Sub_Cat_ID,SubCategories.Sub_Cat_ADesc,MasterInvoice.waterID,SlaveInv.Qty,SlaveInv.Item_Cost,SlaveInv.OfferQty,SlaveInv.Sell_Price,SlaveInv.OfferPrice,SlaveInv.Tax_Per,SlaveInv.Service_Per,SlaveInv.Discount_Per,Multi.P_current_Qnty,SlaveInv.Sub_Cat_ID,MasterInvoice.Store_No  " &
   " SELECT SUM( Qty )AS slavQty,Item_Barcode INTO #ReturnT FROM  Slavereturnsproduct GROUP BY Item_Barcode  select sum(#tbl.qty) - sum(isnull( #ReturnT.slavQty ,0)) as Qty , #tbl.Ptoducts_Desc, #tbl.Sub_Cat_ADesc,round(#tbl.Item_Cost,3)'Item_Cost', " &
-" round((((((sum(#tbl.Qty)-(sum(isnull( #ReturnT.slavQty ,0)))- ISNULL(#tbl.OfferQty, 0) * CONVERT(INT, sum(#tbl .Qty) -(sum(isnull(#ReturnT.slavQty ,0)))   / CASE ISNULL(#tbl.OfferQty, 0) WHEN 0 THEN 1 ELSE #tbl.OfferQty END)) * #tbl.Sell_Price + ((CASE ISNULL(#tbl.OfferQty, 0) WHEN 0 THEN 0 ELSE CONVERT(INT, (sum(#tbl.Qty)   -(sum(isnull( #ReturnT.slavQty ,0))) / CASE ISNULL(#tbl.OfferQty, 0) WHEN 0 THEN 1 ELSE #tbl.OfferQty END)) END) * ISNULL(#tbl.OfferPrice, 0)) / (#tbl.Tax_Per + 1)) * (1 + #tbl.Service_Per)) * (1 - #tbl.Discount_Per)) * (1 + #tbl.Tax_Per)) ,3)AS TotalPrice, " &
+" round((((((sum(#tbl.Qty)-(sum(isnull( #ReturnT.slavQty ,0)))- ISNULL(#tbl.OfferQty, 0) * CONVERT(INT, (sum(#tbl .Qty) -(sum(isnull(#ReturnT.slavQty ,0))))   / CASE ISNULL(#tbl.OfferQty, 0) WHEN 0 THEN 1 ELSE #tbl.OfferQty END)) * max(#tbl.Unit_Price) + ((CASE ISNULL(#tbl.OfferQty, 0) WHEN 0 THEN 0 ELSE CONVERT(INT, (sum(#tbl.Qty)   -(sum(isnull( #ReturnT.slavQty ,0)))) / CASE ISNULL(#tbl.OfferQty, 0) WHEN 0 THEN 1 ELSE #tbl.OfferQty END) END) * ISNULL(#tbl.OfferPrice, 0)) / (#tbl.Tax_Per + 1)) * (1 + #tbl.Service_Per)) * (1 - #tbl.Discount_Per)) * (1 + #tbl.Tax_Per)) ,3)AS TotalPrice, " &
 " round(#tbl.Sell_PriceAfterDiscount,3) 'Sell_PriceAfterDiscount' , #tbl. Sell_Price " &
 "FROM #tbl left join  #ReturnT on #tbl.Item_Barcode=#ReturnT.Item_Barcode  "
         Else
             ' Same as the branch above, except that the net quantity is rounded to three places.
             sqlstring = "SELECT SUM (SlaveInv.Qty)AS Qty,SlaveInv.Item_Barcode,SlaveInv.OfferQty,SlaveInv.OfferPrice,SlaveInv.Sub_Cat_ID,MasterInvoice.Store_No,SlaveInv.Ptoducts_Desc, SubCategories.Sub_Cat_ADesc,SlaveInv.Item_Cost,SlaveInv.Tax_Per,SlaveInv.Service_Per,SlaveInv.Discount_Per, " &
-     "SlaveInv.Sell_Price * (1 - SlaveInv.Discount_Per) AS Sell_PriceAfterDiscount ,ISNULL(pro.P_current_Qnty,0) as Sell_Price " &
+     "SlaveInv.Sell_Price * (1 - SlaveInv.Discount_Per) AS Sell_PriceAfterDiscount ,ISNULL(pro.P_current_Qnty,0) as Sell_Price ,SlaveInv.Sell_Price AS Unit_Price " &
 " into #tbl  " &
 " FROM  SlaveInv INNER JOIN SubCategories ON SlaveInv.Sub_Cat_ID = SubCategories.Sub_Cat_ID INNER JOIN  MasterInvoice ON SlaveInv.Inv_No = MasterInvoice.Invoice_No AND MasterInvoice.point_No = SlaveInv.POSNo  " &
 "INNER JOIN Products Pro ON Pro .P_SubCat_No =  SubCategories.Sub_Cat_ID AND SlaveInv.Item_Barcode = Pro.P_Barcode  " &
@@ -48,7 +48,7 @@ Partial Public Class SalesReportMakerDataAcces
 " WHERE     (MasterInvoice.Sell_Time >=@Start_Sell_Time) AND (MasterInvoice.Sell_Time <= @End_Sell_Time) AND (MasterInvoice.Branch_No =@BranchNo or @BranchNo = -1)  " &
 " GROUP BY SlaveInv.Item_Barcode,Pro.P_Current_Qnty,Pro.P_EDesc,Pro.P_ADesc,Pro.P_ID,Cashier_No,SlaveInv.Ptoducts_Desc,SubCategories.Sub_Cat_ID,SubCategories.Sub_Cat_ADesc,MasterInvoice.waterID,SlaveInv.Qty,SlaveInv.Item_Cost,SlaveInv.OfferQty,SlaveInv.Sell_Price,SlaveInv.OfferPrice,SlaveInv.Tax_Per,SlaveInv.Service_Per,SlaveInv.Discount_Per,Multi.P_current_Qnty,SlaveInv.Sub_Cat_ID,MasterInvoice.Store_No  " &
   " SELECT SUM( Qty )AS slavQty,Item_Barcode INTO #ReturnT FROM  Slavereturnsproduct GROUP BY Item_Barcode  select round(sum(#tbl.qty) - sum(isnull( #ReturnT.slavQty ,0)),3) as Qty , #tbl.Ptoducts_Desc, #tbl.Sub_Cat_ADesc,round(#tbl.Item_Cost,3)'Item_Cost', " &
-" round((((((sum(#tbl.Qty)-(sum(isnull( #ReturnT.slavQty ,0)))- ISNULL(#tbl.OfferQty, 0) * CONVERT(INT, sum(#tbl .Qty) -(sum(isnull(#ReturnT.slavQty ,0)))   / CASE ISNULL(#tbl.OfferQty, 0) WHEN 0 THEN 1 ELSE #tbl.OfferQty END)) * #tbl.Sell_Price + ((CASE ISNULL(#tbl.OfferQty, 0) WHEN 0 THEN 0 ELSE CONVERT(INT, (sum(#tbl.Qty)   -(sum(isnull( #ReturnT.slavQty ,0))) / CASE ISNULL(#tbl.OfferQty, 0) WHEN 0 THEN 1 ELSE #tbl.OfferQty END)) END) * ISNULL(#tbl.OfferPrice, 0)) / (#tbl.Tax_Per + 1)) * (1 + #tbl.Service_Per)) * (1 - #tbl.Discount_Per)) * (1 + #tbl.Tax_Per)),3) AS TotalPrice, " &
+" round((((((sum(#tbl.Qty)-(sum(isnull( #ReturnT.slavQty ,0)))- ISNULL(#tbl.OfferQty, 0) * CONVERT(INT, (sum(#tbl .Qty) -(sum(isnull(#ReturnT.slavQty ,0))))   / CASE ISNULL(#tbl.OfferQty, 0) WHEN 0 THEN 1 ELSE #tbl.OfferQty END)) * max(#tbl.Unit_Price) + ((CASE ISNULL(#tbl.OfferQty, 0) WHEN 0 THEN 0 ELSE CONVERT(INT, (sum(#tbl.Qty)   -(sum(isnull( #ReturnT.slavQty ,0)))) / CASE ISNULL(#tbl.OfferQty, 0) WHEN 0 THEN 1 ELSE #tbl.OfferQty END) END) * ISNULL(#tbl.OfferPrice, 0)) / (#tbl.Tax_Per + 1)) * (1 + #tbl.Service_Per)) * (1 - #tbl.Discount_Per)) * (1 + #tbl.Tax_Per)),3) AS TotalPrice, " &
 " round(#tbl.Sell_PriceAfterDiscount ,3) 'Sell_PriceAfterDiscount', #tbl. Sell_Price " &
 "FROM #tbl left join  #ReturnT on #tbl.Item_Barcode=#ReturnT.Item_Barcode  "
         End If
@@ -94,9 +94,10 @@ Partial Public Class SalesReportMakerDataAcces
             Comm.Parameters.AddWithValue("@End_Sell_Time", Convert.ToDateTime(EndDate & " 23:59:59"))
         End If
         ' SubCate and StoreNo are Object, so these comparisons are late-bound.
+        sqlstring = sqlstring & " WHERE 1 = 1"
         If SubCate <> -1 Then
-            ' The filters are appended straight after the last join condition of the final select.
-            ' Each must begin with AND, and no WHERE may be added.
+            ' The filters are appended after the WHERE of the final select.
+            ' Each must begin with AND.
             sqlstring = sqlstring & " AND #tbl.Sub_Cat_ID = @SubCate"
             Comm.Parameters.AddWithValue("@SubCate", SubCate)
         End If
