@@ -110,8 +110,7 @@ Partial Public Class SalesReportMakerDataAcces
         End If
 
 
-        ' Both are bound on every call, but the SQL only refers to them when a WHERE clause is
-        ' built below.
+        ' Both are bound on every call, and the WHERE clause built below always refers to them.
         Cmd.Parameters.AddWithValue("@CompID", CompID)
         Cmd.Parameters.AddWithValue("@BranchID", BranchID)
         
@@ -151,12 +150,12 @@ Partial Public Class SalesReportMakerDataAcces
             Cmd.Parameters.AddWithValue("@Invoice_No", InvoiceID)
         End If
 
-        ' Company, branch and the ORDER BY are attached only when at least one condition was
-        ' built. Otherwise the bare query runs and row order is not fixed.
+        ' The ORDER BY is attached only when at least one condition was built. Otherwise only
+        ' company and branch are applied and row order is not fixed.
         If Where.Length > 3 Then
             Cmd.CommandText = Str_SQL & " WHERE  PreMasterInvoice.Company_No=@CompID and PreMasterInvoice.Branch_No=@BranchID and " & Where & " ORDER BY SlavInvPre.IndexRow DESC"
         Else
-            Cmd.CommandText = Str_SQL
+            Cmd.CommandText = Str_SQL & " WHERE  PreMasterInvoice.Company_No=@CompID and PreMasterInvoice.Branch_No=@BranchID "
 
         End If
         ' Six minutes, instead of the 30-second default, for wide date ranges.
@@ -169,6 +168,7 @@ Partial Public Class SalesReportMakerDataAcces
             DA.Fill(DT)
             Return DT
         Catch ex As Exception
+            Throw
 
         Finally
             Cmd.Dispose()
@@ -193,14 +193,14 @@ Partial Public Class SalesReportMakerDataAcces
 
         ' LEFT OUTER JOIN keeps products that have no sales lines. ISNULL turns their missing sum
         ' into 0, so they pass the HAVING test.
-        Dim Str_SQL As String = " SELECT ISNULL(SUM(SlaveInv.Qty), 0) AS Quantity , Products.P_Barcode, Products.P_ADesc, " & vbNewLine & _
+        Dim Str_SQL As String = " SELECT ISNULL(SUM(CASE WHEN MasterInvoice.Invoice_No IS NOT NULL THEN SlaveInv.Qty ELSE 0 END), 0) AS Quantity , Products.P_Barcode, Products.P_ADesc, " & vbNewLine & _
                                 "Products.P_Current_Qnty   FROM Products " & vbNewLine & _
                                 "LEFT OUTER JOIN  SlaveInv ON SlaveInv.Item_Barcode = Products.P_Barcode  and Products.CompID = SlaveInv.CompID and Products.BranchID = SlaveInv.BranchNo" & vbNewLine & _
                                 "LEFT OUTER JOIN  MasterInvoice ON SlaveInv.Inv_No = MasterInvoice.Invoice_No and Products.CompID = MasterInvoice.Company_No and Products.BranchID = MasterInvoice.Branch_No" & vbNewLine & _
                                 "AND MasterInvoice.Sell_Time >= @Start_Sell_Time AND MasterInvoice.Sell_Time <= @End_Sell_Time " & vbNewLine & _
                                 "WHERE Products.CompID = @CompID and Products.BranchID=@BranchID " & IIf(Sup_ID <> 0, " AND Products.SupplierNo = @Sup_ID", "") & _
                                 " GROUP BY Products.P_Barcode, Products.P_ADesc, Products.P_Current_Qnty  " & _
-                                " HAVING      (ISNULL(SUM(SlaveInv.Qty), 0) <= @Qty) " & _
+                                " HAVING      (ISNULL(SUM(CASE WHEN MasterInvoice.Invoice_No IS NOT NULL THEN SlaveInv.Qty ELSE 0 END), 0) <= @Qty) " & _
                                 " ORDER BY Quantity "
 
 
