@@ -77,12 +77,13 @@ AND SlaveReturnsProduct.PosNo = MasterReturnsProduct.point_No
 
             End Using
 
-            ' When anything in the Try fails, the message is printed only in debug builds and the
-            ' function returns Nothing.
+            ' When anything in the Try fails, the message is printed in debug builds and the
+            ' error is passed on to the caller.
             Return dt
 
         Catch ex As Exception
             Debug.Print(ex.Message)
+            Throw
         End Try
 
     End Function
@@ -118,6 +119,8 @@ AND SlaveReturnsProduct.PosNo = MasterReturnsProduct.point_No
         Catch ex As Exception
             RetResult = False
             Debug.Print(ex.Message)
+        Finally
+            Con.Dispose()
         End Try
 
     End Function
@@ -128,20 +131,21 @@ AND SlaveReturnsProduct.PosNo = MasterReturnsProduct.point_No
         Dim da As New SqlClient.SqlDataAdapter
         Dim SqlStr As String
         cmd.Connection = Con
-        ' The MAX subquery covers every company and branch for the till. The outer filter then
-        ' keeps that invoice only if it matches CompID and BranchID; otherwise the table is empty.
-        SqlStr = "Select  Invoice_No,Sell_Date,Sell_Time,point_No from MasterInvoice where  Invoice_No = (Select max(Invoice_No) from MasterInvoice where point_No=@PointNo) And Company_No = @CompID And Branch_No =@BranchID "
+        ' The MAX subquery covers only this company and branch for the till. The outer filter
+        ' keeps the same CompID and BranchID.
+        SqlStr = "Select  Invoice_No,Sell_Date,Sell_Time,point_No from MasterInvoice where  Invoice_No = (Select max(Invoice_No) from MasterInvoice where point_No=@PointNo And Company_No = @CompID And Branch_No =@BranchID) And Company_No = @CompID And Branch_No =@BranchID "
         cmd.Parameters.AddWithValue("@PointNo", PointNo)
         cmd.Parameters.AddWithValue("@CompID", CompID)
         cmd.Parameters.AddWithValue("@BranchID", BranchID)
         cmd.CommandText = SqlStr
         Dim Dt As New DataTable
-        ' Errors are swallowed here, and the caller receives Nothing instead of a table.
+        ' Errors are passed on to the caller.
         Try
             da.SelectCommand = cmd
             da.Fill(Dt)
             Return Dt
         Catch ex As Exception
+            Throw
         Finally
             cmd.Dispose()
             Con.Dispose()
@@ -218,7 +222,7 @@ AND SlaveReturnsProduct.PosNo = MasterReturnsProduct.point_No
         If ViewAllPoints = False Then
             ' This fragment follows the time range directly, so it must start with "And".
             addSQL = "And point_No = @ViewPointNo"
-            cmd.Parameters.AddWithValue("@ViewPointNo", BranchID)
+            cmd.Parameters.AddWithValue("@ViewPointNo", Point_Number)
         Else
             addSQL = ""
         End If
@@ -276,6 +280,7 @@ AND SlaveReturnsProduct.PosNo = MasterReturnsProduct.point_No
             da.Fill(dt)
             Return dt
         Catch ex As Exception
+            Throw
         Finally
             cmd.Dispose()
             Con.Dispose()
@@ -377,7 +382,7 @@ AND SlaveReturnsProduct.PosNo = MasterReturnsProduct.point_No
             End If
         End If
 
-        If EndDiscount_Per <> -1 And Not (EndDiscount_Per >= 0) Then
+        If EndDiscount_Per <> -1 And Not (EndDiscount_Per <= 0) Then
             SqlStr = SqlStr & " AND (SlaveInv.Discount_Per <= @EndDiscount_Per)"
             cmd.Parameters.AddWithValue("@EndDiscount_Per", EndDiscount_Per)
         End If
