@@ -54,6 +54,11 @@ Partial Public Class SalesReportMakerDataAcces
             cmd.Parameters.AddWithValue("@Order_Type", Order_Type)
         End If
 
+        If Not payment_type_No = -1 Then
+            cmdtxt &= " AND (MasterInvoice.payment_type_No = @payment_type_No)"
+            cmd.Parameters.AddWithValue("@payment_type_No", payment_type_No)
+        End If
+
         Dim sortText As String = If(SortType Is Nothing, "", SortType.ToString())
         ' ORDER BY cannot take a SQL parameter, so the sort text is added as raw text. Only
         ' letters, digits, underscores, spaces, dots, commas and square brackets are allowed. Any
@@ -63,13 +68,13 @@ Partial Public Class SalesReportMakerDataAcces
         ' The timeout is in seconds, so 360 allows six minutes.
         cmd.CommandTimeout = 360
         Dim dt As New DataTable
-        ' On an error the empty Catch lets the function end without a Return, so callers get
-        ' Nothing.
+        ' An error is passed on to the caller.
         Try
             da.SelectCommand = cmd
             da.Fill(dt)
             Return dt
         Catch ex As Exception
+            Throw
         Finally
             cmd.Dispose()
             con.Dispose()
@@ -176,6 +181,7 @@ Partial Public Class SalesReportMakerDataAcces
                 End If
             End If
         Catch ex As Exception
+            Throw
         Finally
             con.Close()
             cmd.Dispose()
@@ -326,7 +332,7 @@ WHERE  pro.DateValidPeriod BETWEEN @fromdate AND  @todate and Pro.CompID = @Comp
         Return dt
     End Function
     ''' <summary>
-    ''' On any error the empty Catch returns Nothing, so callers must check for it.
+    ''' Any error is passed on to the caller.
     ''' </summary>
     Public Shared Function SP_StatmentOfAccount(FromDate As Date, ToDate As Date, ByVal CustomerNo As Integer, ByVal BranchNo As Integer, LanguageOfReport As Integer, AllPaymentTypes As Boolean) As DataTable
         Try
@@ -363,13 +369,13 @@ WHERE  pro.DateValidPeriod BETWEEN @fromdate AND  @todate and Pro.CompID = @Comp
             da.Dispose()
             Return dt
         Catch ex As Exception
-
+            Throw
         End Try
     End Function
 
     ''' <summary>
-    ''' On any error this also returns Nothing, and its timeout of 0 likewise removes the time
-    ''' limit.
+    ''' Any error here is also passed on to the caller, and its timeout of 0 likewise removes the
+    ''' time limit.
     ''' </summary>
     Public Shared Function SP_SupplierStatmentOfAccount(FromDate As Date, ToDate As Date, ByVal SupplierNo As Integer, ByVal BranchID As Integer) As DataTable
         Try
@@ -399,7 +405,7 @@ WHERE  pro.DateValidPeriod BETWEEN @fromdate AND  @todate and Pro.CompID = @Comp
             da.Dispose()
             Return dt
         Catch ex As Exception
-
+            Throw
         End Try
     End Function
 
@@ -411,8 +417,8 @@ WHERE  pro.DateValidPeriod BETWEEN @fromdate AND  @todate and Pro.CompID = @Comp
         cmd.CommandText = " SELECT ReceiptsCash.ReceiptNo, ReceiptsCash.ReceiptDate, Users.User_Full_Name, Company_Informations.Comp_Logo, ISNULL(ReceiptsCash.CashInBox,0) AS CashInBox FROM ReceiptsCash INNER JOIN Users ON ReceiptsCash.ReceiptUserId = Users.Users_ID CROSS JOIN Company_Informations WHERE ReceiptDate BETWEEN @FromDate AND @ToDate"
         ' Any time part of the input is dropped, so the range covers whole days, from FromDate at
         ' 00:00 through Todate at 23:59.
-        cmd.Parameters.AddWithValue("@FromDate", CDate(FromDate.ToString("dd/MM/yyyy") + " 00:00"))
-        cmd.Parameters.AddWithValue("@Todate", CDate(Todate.ToString("dd/MM/yyyy") + " 23:59"))
+        cmd.Parameters.AddWithValue("@FromDate", FromDate.Date)
+        cmd.Parameters.AddWithValue("@Todate", Todate.Date.AddHours(23).AddMinutes(59))
         da.SelectCommand = cmd
         Dim dt As New DataTable
         da.Fill(dt)
