@@ -232,7 +232,7 @@ Partial Public Class SalesReportMakerDataAcces
                         "                                        and MasterReturnsProduct.Company_No =MasterInvoice.Company_No " + vbNewLine +
                         "                                        and  MasterInvoice.Branch_No =MasterReturnsProduct.Branch_No  WHERE (MasterInvoice.Sell_Time >= @Start_Sell_Time) " + vbNewLine +
                         "                                            AND (MasterInvoice.Sell_Time <= @End_Sell_Time) " + vbNewLine +
-                        "                                            AND MasterInvoice.Branch_No = @BranchNo   "
+                        "                                               "
 
         If BarcodeInfo <> "" Then
             ' This matches one barcode against a comma-separated list by wrapping both in commas.
@@ -274,7 +274,7 @@ Partial Public Class SalesReportMakerDataAcces
         End If
 
         ' -1 means no payment filter. A DBNull value also skips the filter.
-        If payment_type_No <> -1 Then
+        If payment_type_No IsNot DBNull.Value AndAlso payment_type_No <> -1 Then
             If payment_type_No.Equals(DBNull.Value) = False Then
                 ' The tax-free payment type is not matched by number. It selects any invoice that
                 ' carries a tax-free card number, whatever its payment_type_No is.
@@ -288,7 +288,7 @@ Partial Public Class SalesReportMakerDataAcces
 
         End If
 
-        If EndDiscount_Per <> -1 And Not (EndDiscount_Per >= 0) Then
+        If EndDiscount_Per <> -1 And Not (EndDiscount_Per <= 0) Then
             Str = Str + " AND (SlaveInv.Discount_Per <= @EndDiscount_Per)"
             comm.Parameters.AddWithValue("@EndDiscount_Per", EndDiscount_Per)
         End If
@@ -301,12 +301,13 @@ Partial Public Class SalesReportMakerDataAcces
 
 
         If CarNumber <> "" Then
-            Str = Str + " AND (SlaveInv.Cust_CarNumber >= @Cust_CarNumber) "
+            Str = Str + " AND (SlaveInv.Cust_CarNumber = @Cust_CarNumber) "
             comm.Parameters.AddWithValue("@Cust_CarNumber", CarNumber)
         End If
 
         If sup_ID <> 0 Then
-            comm.CommandText = comm.CommandText & " And Products.SupplierNo = " & sup_ID
+            Str = Str + " And (SlaveInv.Item_Barcode In (Select Products.P_Barcode FROM Products WHERE Products.SupplierNo = @SupplierNo And Products.CompID = MasterInvoice.Company_No And Products.BranchID = MasterInvoice.Branch_No)) "
+            comm.Parameters.AddWithValue("@SupplierNo", sup_ID)
 
         End If
 
