@@ -239,6 +239,11 @@ Partial Public Class InvoiceDataAcces
             oSqlCommand.ExecuteNonQuery()
             ID = 1
         Catch ex As Exception
+            tra.Rollback()
+            tra.Dispose()
+            oSqlCommand.Dispose()
+            oSqlConnection.Close()
+            Throw
 
         End Try
         Try
@@ -315,6 +320,11 @@ Partial Public Class InvoiceDataAcces
             oSqlCommand.ExecuteNonQuery()
             bID = 1
         Catch ex As Exception
+            tra.Rollback()
+            tra.Dispose()
+            oSqlCommand.Dispose()
+            oSqlConnection.Close()
+            Throw
 
         End Try
         Try
