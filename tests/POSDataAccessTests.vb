@@ -27,4 +27,21 @@ Public Class POSDataAccessTests
         End Try
     End Sub
 
+    ' A sale is numbered from the highest invoice number: when that read fails, the error comes
+    ' through instead of 0, from which numbering would start again at 1.
+    <Fact>
+    Public Sub FailedReadOfTheHighestInvoiceNumberIsNoZero()
+        Dim folder = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Dim before = Directory.GetCurrentDirectory()
+        Try
+            Directory.SetCurrentDirectory(folder)
+            File.WriteAllText(Path.Combine(folder, "CS.txt"), SharedModule.Encrypt("Data Source=127.0.0.1,1;Initial Catalog=POS;User Id=sa;Password=pos;Connect Timeout=2;"))
+            Assert.ThrowsAny(Of Exception)(Function() InvoiceDataAcces.GetMaxInvoice(1, 1))
+        Finally
+            Directory.SetCurrentDirectory(before)
+            Directory.Delete(folder, True)
+        End Try
+    End Sub
+
 End Class
