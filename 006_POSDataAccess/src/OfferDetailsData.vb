@@ -406,7 +406,7 @@ CustomerChoose, SameItemDiscount,CompID,BranchID )  VALUES     (@Offer_No,(SELEC
         cmd.Parameters.AddWithValue("@CompID", CompID)
         cmd.Parameters.AddWithValue("@BranchID", BranchID)
         cmd.Parameters.AddWithValue("@Offer_No", Offer_No)
-        ' Nothing or "" becomes "1", and each zero amount below
+        ' As in the insert, Nothing or "" becomes "1", and a zero quantity or total offer price
         ' becomes 1.
         If (P_Barcode_Gift = Nothing) Then
             cmd.Parameters.AddWithValue("@P_Barcode_Gift", "1")
@@ -419,7 +419,7 @@ CustomerChoose, SameItemDiscount,CompID,BranchID )  VALUES     (@Offer_No,(SELEC
             cmd.Parameters.AddWithValue("@Qty_Gift", Qty_Gift)
         End If
         If Price_Gift = 0 Then
-            cmd.Parameters.AddWithValue("@Price_Gift", "1")
+            cmd.Parameters.AddWithValue("@Price_Gift", Price_Gift)
         Else
             cmd.Parameters.AddWithValue("@Price_Gift", Price_Gift)
         End If
@@ -430,7 +430,7 @@ CustomerChoose, SameItemDiscount,CompID,BranchID )  VALUES     (@Offer_No,(SELEC
             cmd.Parameters.AddWithValue("@Total_Offer_Price", Total_Offer_Price)
         End If
         If Offer_Discount_Per = 0 Then
-            cmd.Parameters.AddWithValue("@Offer_Discount_Per", "1")
+            cmd.Parameters.AddWithValue("@Offer_Discount_Per", Offer_Discount_Per)
         Else
             cmd.Parameters.AddWithValue("@Offer_Discount_Per", Offer_Discount_Per)
         End If
