@@ -3,7 +3,8 @@ Imports System.Data.SqlClient
 ''' <summary>
 ''' Shared data-access helpers for instalment plans (Tbl_Premiums) and their instalments
 ''' (Tbl_SlavePremium). Each call opens its own connection. On any exception the method returns
-''' Nothing instead of throwing, so callers must check for Nothing.
+''' Nothing instead of throwing, so callers must check for Nothing; _MasterInsert and _SlaveInsert
+''' pass the exception on instead.
 ''' </summary>
 Public Class Premiums
 
@@ -29,14 +30,13 @@ Public Class Premiums
         Try
             conn.Open()
             ' Returns the first column of the first row that SP_Premium yields for InsertMaster.
-            ' If no row comes back, CInt(Nothing) gives 0; a DBNull value throws and the method
-            ' returns Nothing.
+            ' If no row comes back, CInt(Nothing) gives 0; a DBNull value throws to the caller.
             val = CInt(command.ExecuteScalar())
 
             Return val
 
         Catch ex As Exception
-
+            Throw
         Finally
             ' Finally runs even after the Return in Try, so the connection is closed on both
             ' success and failure.
@@ -100,7 +100,7 @@ Public Class Premiums
             Return val
 
         Catch ex As Exception
-
+            Throw
         Finally
             If conn.State = ConnectionState.Open Then conn.Close()
         End Try
