@@ -55,6 +55,21 @@ Public Class QuaneTecSalesStepsTests
         Assert.Equal(0, CInt(db.Scalar("SELECT (SELECT COUNT(*) FROM PreMasterInvoice) + (SELECT COUNT(*) FROM SlavInvPre)")))
     End Sub
 
+    ' A held line with no offer price: its proforma keeps the line under the header.
+    <Fact>
+    Public Sub ProformaKeepsAHeldLineWithoutOfferPrice()
+        db.Scalar("INSERT INTO Hold_Table (Hold_Number, BranchID, CompID, CasheerNo, PointNo, HoldTime) VALUES (1703, 1, 1, 1, 1, GETDATE())")
+        db.Scalar("INSERT INTO SlaveTable (Table_No, Item_Barcode, Ptoducts_Desc, Qty, Sell_Price, Unit_Price, OfferPrice, BranchID, CompID) VALUES (1703, N'2903', N'Tea', 1, 2, 2, NULL, 1, 1)")
+        Dim converted = POSBuissnes.PreSalesInvoice.InsertDataFromSlaveTableToPreInvoice(POSBuissnes.Hold_Table.Get_SlaveTableByHoldNo(1703))
+        Dim lines = CInt(db.Scalar("SELECT COUNT(*) FROM SlavInvPre WHERE Inv_No = 1703"))
+        POSBuissnes.PreSalesInvoice.DeleteProformaMastaer()
+        POSBuissnes.PreSalesInvoice.DeleteProformaSales()
+        db.Scalar("DELETE FROM SlaveTable WHERE Table_No = 1703")
+        db.Scalar("DELETE FROM Hold_Table WHERE Hold_Number = 1703")
+        Assert.True(converted)
+        Assert.Equal(1, lines)
+    End Sub
+
     ' "abc" typed in the paid box and Cash pressed: the code's message, and no payment is taken.
     <Fact>
     Public Sub LettersInThePaidBoxAreRefused()
