@@ -29,9 +29,7 @@ Partial Public Class ProductData
                 Else
                     ' Mult is matched on barcode, branch and StoreNo, so each product yields one
                     ' result row for that store.
-                    ' Totalprofit here still multiplies by Products.P_Current_Qnty, not by
-                    ' Mult.P_Current_Qnty.
-                    cmd.CommandText = " SELECT     dbo.Products.P_Barcode, dbo.Products.P_ADesc, CONVERT(DECIMAL(18, 4), dbo.Products.P_Cost * (dbo.Tax.Tax_Value / 100 + 1)) AS P_Cost, Mult.P_Current_Qnty, dbo.Products.P_ID,  CONVERT(DECIMAL(18, 3), dbo.Products.P_Price1 * (dbo.Tax.Tax_Value / 100 + 1)) AS PriceSale, dbo.Products.P_Price3 * (dbo.Tax.Tax_Value / 100 + 1) AS PriceSale2, CONVERT(DECIMAL(18, 3), (dbo.Products.P_Price1 * (dbo.Tax.Tax_Value / 100 + 1) - dbo.Products.P_Cost * (dbo.Tax.Tax_Value / 100 + 1)) * dbo.Products.P_Current_Qnty) AS Totalprofit, dbo.Tax.Tax_Value, dbo.Products.DateValidPeriod, dbo.SubCategories.Sub_Cat_ADesc Col_Sub2, dbo.SubCategories.Sub_Cat_EDesc FROM         dbo.Products INNER JOIN dbo.Tax ON dbo.Products.P_Tax = dbo.Tax.Tax_ID 
+                    cmd.CommandText = " SELECT     dbo.Products.P_Barcode, dbo.Products.P_ADesc, CONVERT(DECIMAL(18, 4), dbo.Products.P_Cost * (dbo.Tax.Tax_Value / 100 + 1)) AS P_Cost, Mult.P_Current_Qnty, dbo.Products.P_ID,  CONVERT(DECIMAL(18, 3), dbo.Products.P_Price1 * (dbo.Tax.Tax_Value / 100 + 1)) AS PriceSale, dbo.Products.P_Price3 * (dbo.Tax.Tax_Value / 100 + 1) AS PriceSale2, CONVERT(DECIMAL(18, 3), (dbo.Products.P_Price1 * (dbo.Tax.Tax_Value / 100 + 1) - dbo.Products.P_Cost * (dbo.Tax.Tax_Value / 100 + 1)) * Mult.P_Current_Qnty) AS Totalprofit, dbo.Tax.Tax_Value, dbo.Products.DateValidPeriod, dbo.SubCategories.Sub_Cat_ADesc Col_Sub2, dbo.SubCategories.Sub_Cat_EDesc FROM         dbo.Products INNER JOIN dbo.Tax ON dbo.Products.P_Tax = dbo.Tax.Tax_ID 
                       INNER JOIN  dbo.MultiStoreQuantity AS Mult ON Mult.ProductNo = dbo.Products.P_Barcode  and Products.BranchID = Mult.BranchID and Mult.StoreNo = @StoreNo
                       INNER JOIN   dbo.SubCategories ON dbo.Products.P_SubCat_No = dbo.SubCategories.Sub_Cat_ID and SubCategories.CompID =Products.CompID 
                       and Products.BranchID = SubCategories.BranchID  and  Products.BranchID=SubCategories.BranchID and Products.CompID=SubCategories.CompID WHERE(dbo.Products.P_Current_Qnty <> 0)  and Products.CompID=@CompID  And Products.BranchID=@BranchID "
@@ -46,8 +44,8 @@ Partial Public Class ProductData
                       INNER JOIN  dbo.SubCategories ON dbo.Products.P_SubCat_No = dbo.SubCategories.Sub_Cat_ID and SubCategories.CompID =Products.CompID 
                       and Products.BranchID = SubCategories.BranchID  and  Products.BranchID=SubCategories.BranchID and Products.CompID=SubCategories.CompID  WHERE(dbo.Products.P_Current_Qnty <> 0)  And Products.CompID=@CompID  And Products.BranchID=@BranchID  "
                     Else
-                        cmd.CommandText = " SELECT dbo.Products.P_Barcode, dbo.Products.P_ADesc, CONVERT(DECIMAL(18, 4), dbo.Products.P_Cost * (dbo.Tax.Tax_Value / 100 + 1)) AS P_Cost, Mult.P_Current_Qnty, dbo.Products.P_ID,  CONVERT(DECIMAL(18, 3), dbo.Products.P_Price1 * (dbo.Tax.Tax_Value / 100 + 1)) AS PriceSale, dbo.Products.P_Price3 * (dbo.Tax.Tax_Value / 100 + 1) AS PriceSale2, CONVERT(DECIMAL(18, 3), (dbo.Products.P_Price1 * (dbo.Tax.Tax_Value / 100 + 1) - dbo.Products.P_Cost * (dbo.Tax.Tax_Value / 100 + 1)) * dbo.Products.P_Current_Qnty) AS Totalprofit, dbo.Tax.Tax_Value, dbo.Products.DateValidPeriod, dbo.SubCategories.Sub_Cat_ADesc AS Col_Sub2  " &
-                                              " FROM         dbo.Products INNER JOIN  dbo.Tax ON dbo.Products.P_Tax = dbo.Tax.Tax_ID INNER JOIN  dbo.MultiStoreQuantity AS Mult ON Mult.ProductNo = dbo.Products.P_Barcode  and Products.BranchID = Mult.BranchID
+                        cmd.CommandText = " SELECT dbo.Products.P_Barcode, dbo.Products.P_ADesc, CONVERT(DECIMAL(18, 4), dbo.Products.P_Cost * (dbo.Tax.Tax_Value / 100 + 1)) AS P_Cost, Mult.P_Current_Qnty, dbo.Products.P_ID,  CONVERT(DECIMAL(18, 3), dbo.Products.P_Price1 * (dbo.Tax.Tax_Value / 100 + 1)) AS PriceSale, dbo.Products.P_Price3 * (dbo.Tax.Tax_Value / 100 + 1) AS PriceSale2, CONVERT(DECIMAL(18, 3), (dbo.Products.P_Price1 * (dbo.Tax.Tax_Value / 100 + 1) - dbo.Products.P_Cost * (dbo.Tax.Tax_Value / 100 + 1)) * Mult.P_Current_Qnty) AS Totalprofit, dbo.Tax.Tax_Value, dbo.Products.DateValidPeriod, dbo.SubCategories.Sub_Cat_ADesc AS Col_Sub2  " &
+                                              " FROM         dbo.Products INNER JOIN  dbo.Tax ON dbo.Products.P_Tax = dbo.Tax.Tax_ID INNER JOIN  dbo.MultiStoreQuantity AS Mult ON Mult.ProductNo = dbo.Products.P_Barcode  and Products.BranchID = Mult.BranchID and Mult.StoreNo = @StoreNo
                      INNER JOIN  dbo.SubCategories ON dbo.Products.P_SubCat_No = dbo.SubCategories.Sub_Cat_ID  and  Products.BranchID=SubCategories.BranchID and Products.CompID=SubCategories.CompID" &
                                               "  WHERE(dbo.Products.P_Current_Qnty <> 0)  And Products.CompID=@CompID  And Products.BranchID=@BranchID  "
                     End If
@@ -66,9 +64,9 @@ Partial Public Class ProductData
                     Else
                         cmd.CommandText = "SELECT dbo.Products.P_Barcode, dbo.Products.P_ADesc, CONVERT(DECIMAL(18, 4), dbo.Products.P_Cost) AS P_Cost, Mult.P_Current_Qnty, dbo.Products.P_ID, " &
                                           "CONVERT(DECIMAL(18, 3),  dbo.Products.P_Price1) AS PriceSale, dbo.Products.P_Price3 * (dbo.Tax.Tax_Value / 100 + 1) AS PriceSale2, " &
-                                          "CONVERT(DECIMAL(18, 3), dbo.Products.P_Price1 - dbo.Products.P_Cost)  * dbo.Products.P_Current_Qnty AS Totalprofit, " &
+                                          "CONVERT(DECIMAL(18, 3), dbo.Products.P_Price1 - dbo.Products.P_Cost)  * Mult.P_Current_Qnty AS Totalprofit, " &
                                           "dbo.Tax.Tax_Value, dbo.Products.DateValidPeriod, dbo.SubCategories.Sub_Cat_ADesc AS Col_Sub2  " &
-                                          "FROM  dbo.Products INNER JOIN  dbo.Tax ON dbo.Products.P_Tax = dbo.Tax.Tax_ID INNER JOIN  dbo.MultiStoreQuantity AS Mult ON Mult.ProductNo = dbo.Products.P_Barcode and Products.BranchID = Mult.BranchID " &
+                                          "FROM  dbo.Products INNER JOIN  dbo.Tax ON dbo.Products.P_Tax = dbo.Tax.Tax_ID INNER JOIN  dbo.MultiStoreQuantity AS Mult ON Mult.ProductNo = dbo.Products.P_Barcode and Products.BranchID = Mult.BranchID and Mult.StoreNo = @StoreNo " &
                                           "INNER JOIN  dbo.SubCategories ON dbo.Products.P_SubCat_No = dbo.SubCategories.Sub_Cat_ID  and  Products.BranchID=SubCategories.BranchID and Products.CompID=SubCategories.CompID  WHERE(dbo.Products.P_Current_Qnty <> 0)  And Products.CompID=@CompID  And Products.BranchID=@BranchID   "
                     End If
                 End If
@@ -108,7 +106,7 @@ Partial Public Class ProductData
                         ' This LEFT JOIN matches on barcode, branch and StoreNo, so a product
                         ' appears once, with quantity 0 when the store has no row for it.
                         cmd.CommandText = " SELECT  Products.P_Barcode, SubCategories.Sub_Cat_ADesc AS Col_Sub2, Products.P_ADesc, CONVERT(DECIMAL(18, 4), Products.P_Cost * (Tax.Tax_Value / 100 + 1)) AS P_Cost, ISNULL(mult. P_Current_Qnty,0) as P_Current_Qnty,Products.P_ID, CONVERT(DECIMAL(18, 3), " &
-                    "    Products.P_Price1 * (Tax.Tax_Value / 100 + 1)) AS PriceSale,Products.P_Price3 * (Tax.Tax_Value / 100 + 1) AS PriceSale2, CONVERT(DECIMAL(18, 3) ,( Products.P_Price1 * (Tax.Tax_Value / 100 + 1) - (Products.P_Cost * (Tax.Tax_Value / 100 + 1))) * Products.P_Current_Qnty  )  " &
+                    "    Products.P_Price1 * (Tax.Tax_Value / 100 + 1)) AS PriceSale,Products.P_Price3 * (Tax.Tax_Value / 100 + 1) AS PriceSale2, CONVERT(DECIMAL(18, 3) ,( Products.P_Price1 * (Tax.Tax_Value / 100 + 1) - (Products.P_Cost * (Tax.Tax_Value / 100 + 1))) * ISNULL(mult.P_Current_Qnty,0)  )  " &
                     "  AS Totalprofit  ,Tax.Tax_Value , Products.DateValidPeriod  as DateValidPeriod  FROM   Products INNER JOIN  " &
                     " SubCategories On Products.P_SubCat_No = SubCategories.Sub_Cat_ID   and  Products.BranchID=SubCategories.BranchID and Products.CompID=SubCategories.CompID  INNER JOIN   " &
                     "Tax On Products.P_Tax = Tax.Tax_ID left  " &
@@ -123,11 +121,11 @@ Partial Public Class ProductData
                         "  Tax On Products.P_Tax = Tax.Tax_ID   where Products.CompID=@CompID  And Products.BranchID=@BranchID "
                     Else
                         cmd.CommandText = " Select    Products.P_Barcode, Products.P_ADesc, SubCategories.Sub_Cat_ADesc  As Col_Sub2, CONVERT(Decimal(18, 4) , Products.P_Cost) As P_Cost, ISNULL(mult. P_Current_Qnty,0) As P_Current_Qnty,Products.P_ID, CONVERT(Decimal(18, 3), " &
-                        "       Products.P_Price1 ) As PriceSale,Products.P_Price3 * (Tax.Tax_Value / 100 + 1) As PriceSale2, CONVERT(Decimal(18, 3) , (Products.P_Price1  - Products.P_Cost) * Products.P_Current_Qnty  )  " &
+                        "       Products.P_Price1 ) As PriceSale,Products.P_Price3 * (Tax.Tax_Value / 100 + 1) As PriceSale2, CONVERT(Decimal(18, 3) , (Products.P_Price1  - Products.P_Cost) * ISNULL(mult.P_Current_Qnty,0)  )  " &
                         "    As Totalprofit  ,Tax.Tax_Value , Products.DateValidPeriod As DateValidPeriod  FROM Products INNER JOIN  " &
                         "      SubCategories On Products.P_SubCat_No = SubCategories.Sub_Cat_ID  and  Products.BranchID=SubCategories.BranchID and Products.CompID=SubCategories.CompID  INNER JOIN   " &
                         "Tax On Products.P_Tax = Tax.Tax_ID left  " &
-                        "JOIN MultiStoreQuantity Mult On Mult.ProductNo  =Products.P_Barcode where   Products.CompID=@CompID  And Products.BranchID=@BranchID "
+                        "JOIN MultiStoreQuantity Mult On Products.BranchID = Mult.BranchID and Mult.ProductNo  =Products.P_Barcode And Mult.StoreNo = @StoreNo where   Products.CompID=@CompID  And Products.BranchID=@BranchID "
                     End If
                 End If
             End If
