@@ -231,7 +231,7 @@ Partial Public Class ProductData
         ' Same shape as GetMin: one row, with Max as DBNull when the day has no invoices, and
         ' Nothing on error.
         sCode.CommandText = "SELECT  max(Invoice_No) AS Max FROM MasterInvoice  WHERE  (Sell_Date = @ToDate) and Branch_No =@Branch_No"
-        ToDate = CDate(Format(ToDate, "dd/MM/yyyy"))
+        ToDate = CDate(ToDate).Date
 
         sCode.Parameters.AddWithValue("@ToDate", ToDate)
 
