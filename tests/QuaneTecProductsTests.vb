@@ -192,4 +192,34 @@ Public Class QuaneTecProductsTests
         Assert.Equal(1, listed)
         Assert.Equal("Postingnotcomplitepleaseselectpathfromsettings", message)
     End Sub
+    ' The cost list of a store other than the sales store lists an item once, with that store's
+    ' quantity and the profit on it: 4 of 10 held in store 711 at price 3 and cost 1 give 8.
+    <Fact>
+    Public Sub CostListOfAStoreShowsItsOwnQuantityOnce()
+        Category(710, 7101, "Oil")
+        db.Scalar("INSERT INTO Stores (Store_ID, Store_AName, Store_EName, SalesStore, BranchNo, CompID, BranchID) VALUES (711, 'Store 711', 'Store 711', 0, 1, 1, 1)")
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_Cat_No, P_SubCat_No, P_Tax, P_Price1, P_Cost, P_Current_Qnty, CompID, BranchID) VALUES ('7100001', '7100001', 'Olive oil', 'Olive oil', 710, 7101, 1, 3, 1, 10, 1, 1)")
+        db.Scalar("INSERT INTO MultiStoreQuantity (ProductNo, StoreNo, P_Current_Qnty, CompID, BranchID) VALUES ('7100001', 711, 4, 1, 1)")
+        db.Scalar("INSERT INTO MultiStoreQuantity (ProductNo, StoreNo, P_Current_Qnty, CompID, BranchID) VALUES ('7100001', 712, 6, 1, 1)")
+        Dim rows As DataRow() = Nothing
+        OnSta(Sub()
+                  Using card As New frm_Products
+                      card.Show()
+                      card.TabControlProducts.SelectedTab = card.TabP_Cost
+                      card.Cmb_FromStoreQty.SelectedValue = 711
+                      card.Btn_Show.PerformClick()
+                      rows = CType(card.gvCostProduct.DataSource, DataTable).Select("P_Barcode = '7100001'")
+                  End Using
+              End Sub)
+        Assert.Equal(4.0, CDbl(rows.Single()("P_Current_Qnty")))
+        Assert.Equal(8.0, CDbl(rows.Single()("Totalprofit")))
+    End Sub
+    ' The Excel list of a sub-group reads its items.
+    <Fact>
+    Public Sub ExcelListOfASubGroupHasItsItems()
+        Category(711, 7111, "Rice")
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_Cat_No, P_SubCat_No, P_Current_Qnty, CompID, BranchID) VALUES ('7110001', '7110001', 'Basmati', 'Basmati', 711, 7111, 5, 1, 1)")
+        Dim items = Product.Exel(7111, 0, 1, 1).Tables(0)
+        Assert.Equal("Basmati", items.Rows.Cast(Of DataRow)().Single()("P_ADesc"))
+    End Sub
 End Class
