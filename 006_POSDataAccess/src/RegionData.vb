@@ -352,7 +352,9 @@ Public Class RegionData
             CmdObj.ExecuteScalar()
             ID = CmdObj.Parameters("@ID").Value
             GetMaxZIPNo = ID
+        Catch ex As InvalidCastException
         Catch ex As Exception
+            Throw
         Finally
             If ConObj.State = ConnectionState.Open Then ConObj.Close()
         End Try
