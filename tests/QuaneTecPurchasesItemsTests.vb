@@ -116,6 +116,28 @@ Public Class QuaneTecPurchasesItemsTests
         Assert.Equal(27.5, CDbl(db.Scalar("SELECT SUM(Debt) " & lines)), 3)
     End Sub
 
+    ' A purchase into a store that is not the sales store (as Frm_PurchaseGalvazo saves it) keeps
+    ' that store's lowest and highest cost: 5 bought at 3 where 2 were held at 4 give 3 and 4.
+    <Fact>
+    Public Sub PurchaseIntoAnotherStoreKeepsItsLowestAndHighestCost()
+        Items(3210, "3210001")
+        db.Scalar("INSERT INTO Stores (Store_ID, Store_AName, Store_EName, SalesStore, BranchNo, CompID, BranchID) VALUES (3210, N'Back 3210', N'Back 3210', 0, 1, 1, 1)")
+        db.Scalar("INSERT INTO MultiStoreQuantity (ProductNo, StoreNo, P_Current_Qnty, P_Cost, lastcost, LowerCost, HeightCost, CompID, BranchID) VALUES (N'3210001', 3210, 2, 4, 4, 4, 4, 1, 1)")
+        Dim lines As New DataTable
+        For Each c In {"Barcode", "P_ID", "ItemName", "IsReplP1P2", "ExpairyDate"}
+            lines.Columns.Add(c)
+        Next
+        For Each c In {"Quantity", "UnitPriceWithTDS", "P_Cost", "SalePrice", "Tax", "G_ID", "Unit_No", "Services", "Discount", "IndexRow"}
+            lines.Columns.Add(c, GetType(Decimal))
+        Next
+        lines.Rows.Add("3210001", "3210001", "Item 3210001", "False", "", 5, 3, 3, 5, 0, 32101, 1, 0, 0, 0)
+        Purchase.PNo = 0
+        Assert.True(Purchase.AddNew_MasterPurchase(1, 1, 1, 1, 3210, 1, 1, 1, 1, -1, -1, -1, 1, 15, 0, lines, "S-3210", "", False, False, Date.Today, 0, True, False, Nothing, Nothing, False))
+        Dim costs = "FROM MultiStoreQuantity WHERE ProductNo = N'3210001' AND StoreNo = 3210"
+        Assert.Equal(3.0, CDbl(db.Scalar("SELECT LowerCost " & costs)), 3)
+        Assert.Equal(4.0, CDbl(db.Scalar("SELECT HeightCost " & costs)), 3)
+    End Sub
+
     ' A purchase on credit is owed on the supplier's statement screen: 27.50 less two payments of
     ' 10.50 made today in the payment window (as the purchase screen opens it) leaves 6.50, in all
     ' and in today's period.
