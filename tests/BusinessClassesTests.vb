@@ -68,4 +68,17 @@ Public Class BusinessClassesTests
         Assert.Equal(12, CInt(SalesReportMaker.dtAllPointValueData(day, day, ":", ":", -1, -1, -1, -1, -1, "Select All", 0, 0, -1, -1, "", False, 1).Rows(0)("PointValue")))
         Assert.Equal(3, CInt(SalesReportMaker.GetAllVisitors(day, day, "00:00", "12:00", -1, -1, -1, -1, -1, "Select All", 0, 0, 1, -1, 0).Rows(0)("Vositors")))
     End Sub
+    <Fact>
+    Public Sub SplitPaymentsOfAnInvoiceAreDeletedAgain()
+        Dim split As New DataTable
+        split.Columns.Add("PayID", GetType(Short))
+        split.Columns.Add("PaymentType", GetType(String))
+        split.Columns.Add("PayValue", GetType(Double))
+        split.Rows.Add(1, "1", 4)
+        split.Rows.Add(2, "3", 6)
+        Assert.True(CBool(Rest.AddNew_MultiPayments(8, 4611, split, 1, 1, 1)))
+        Assert.Equal(2, CInt(db.Scalar("SELECT COUNT(*) FROM MixPayment WHERE Inv_No = 4611")))
+        Rest.DeleteMultiPayment(4611, 1, 1)
+        Assert.Equal(0, CInt(db.Scalar("SELECT COUNT(*) FROM MixPayment WHERE Inv_No = 4611")))
+    End Sub
 End Class
