@@ -81,4 +81,11 @@ Public Class BusinessClassesTests
         Rest.DeleteMultiPayment(4611, 1, 1)
         Assert.Equal(0, CInt(db.Scalar("SELECT COUNT(*) FROM MixPayment WHERE Inv_No = 4611")))
     End Sub
+
+    <Fact>
+    Public Sub ComponentWithNoProductLeavesTheItemsCost()
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_Cost, CompID, BranchID) VALUES (N'4612', N'4612', N'Tray', 3, 1, 1)")
+        RelatedMaterialOfProduct.addBarcod("4612", "4612-none", 2, 1)
+        Assert.Equal(3.0, CDbl(db.Scalar("SELECT P_Cost FROM Products WHERE P_ID = N'4612'")))
+    End Sub
 End Class
