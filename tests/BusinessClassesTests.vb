@@ -88,4 +88,14 @@ Public Class BusinessClassesTests
         RelatedMaterialOfProduct.addBarcod("4612", "4612-none", 2, 1)
         Assert.Equal(3.0, CDbl(db.Scalar("SELECT P_Cost FROM Products WHERE P_ID = N'4612'")))
     End Sub
+
+    <Fact>
+    Public Sub LeastSoldItemsCountOnlyTheSalesOfThePeriod()
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_Current_Qnty, CompID, BranchID) VALUES (N'4613', N'4613', N'Jar', 9, 1, 1)")
+        db.Scalar("INSERT INTO MasterInvoice (Invoice_No, point_No, Company_No, Branch_No, Sell_Date, Sell_Time) VALUES (4613, 1, 1, 1, '2020-01-05', '2020-01-05 10:00:00')")
+        db.Scalar("INSERT INTO SlaveInv (Inv_No, POSNo, BranchNo, CompID, Item_Barcode, Qty, Sell_Price) VALUES (4613, 1, 1, 1, N'4613', 5, 2)")
+        Dim day = Date.Today.ToShortDateString
+        Dim jar = SalesReportMaker.SelectGet_ReportOfProduct(day, day, 0, 0).Select("P_Barcode = '4613'")
+        Assert.Equal(0.0, CDbl(Assert.Single(jar)("Quantity")))
+    End Sub
 End Class
