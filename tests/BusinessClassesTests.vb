@@ -98,4 +98,15 @@ Public Class BusinessClassesTests
         Dim jar = SalesReportMaker.SelectGet_ReportOfProduct(day, day, 0, 0).Select("P_Barcode = '4613'")
         Assert.Equal(0.0, CDbl(Assert.Single(jar)("Quantity")))
     End Sub
+
+    <Fact>
+    Public Sub GroupSalesOfAStorePriceTheUnitsSold()
+        db.Scalar("INSERT INTO SubCategories (Sub_Cat_ID, Sub_Cat_ADesc, CompID, BranchID) VALUES (4614, N'Cups', 1, 1)")
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_SubCat_No, P_Current_Qnty, CompID, BranchID) VALUES (N'4614', N'4614', N'Cup', 4614, 50, 1, 1)")
+        db.Scalar($"INSERT INTO MasterInvoice (Invoice_No, point_No, Company_No, Branch_No, Store_No, Cashier_No, Sell_Date, Sell_Time) VALUES (4614, 1, 1, 1, 1, 1, '{Date.Today:yyyy-MM-dd}', '{Date.Today:yyyy-MM-dd} 10:00:00')")
+        db.Scalar("INSERT INTO SlaveInv (Inv_No, POSNo, BranchNo, CompID, Item_Barcode, Ptoducts_Desc, Sub_Cat_ID, Qty, Sell_Price, Item_Cost) VALUES (4614, 1, 1, 1, N'4614', N'Cup', 4614, 2, 10, 4)")
+        Dim day = Date.Today.ToShortDateString
+        Dim rows = SalesReportMaker.Get_ReportOfGropSales(day, day, ":", ":", 4614, 1, -1).Rows
+        Assert.Equal(20.0, CDbl(Assert.Single(rows.Cast(Of DataRow))("TotalPrice")))
+    End Sub
 End Class
