@@ -728,7 +728,7 @@ Public Class Frm_AllInvoiceOfTheCurrentDay
         If Frm.DtmultiPayment.Rows.Count = 0 Then
             Exit Sub
         End If
-        POSBuissnes.Rest.AddNew_MultiPayments(PayType, InvNo, Frm.DtmultiPayment, CompID, LocalBranchNo, -1)
+        POSBuissnes.Rest.AddNew_MultiPayments(PayType, InvNo, Frm.DtmultiPayment, CompID, -1, LocalBranchNo)
     End Sub
     Private Sub CheckMulti(ByVal InvNo As Integer)
         If POSBuissnes.Invoice.GetPayType(InvNo) = 8 Then
