@@ -70,10 +70,13 @@ Public Class frm_SalesCard
             If msg = MsgBoxResult.Yes Then
                 ' Deletes by the number in the text box rather than by the node's Tag, so it
                 ' relies on AfterSelect having filled that box.
-                POSBuissnes.SalesCard.DeleteCard(Val(txtCardNo.Text))
-
-                Dim F = New frm_Msg(SharedFunction.ChangeMessages("DeleteSuccessfully"), False, 0)
-                F.ShowDialog()
+                If POSBuissnes.SalesCard.DeleteCard(Val(txtCardNo.Text)) = 1 Then
+                    Dim F = New frm_Msg(SharedFunction.ChangeMessages("DeleteSuccessfully"), False, 0)
+                    F.ShowDialog()
+                Else
+                    Dim F = New frm_Msg(SharedFunction.ChangeMessages("DeleteNotCompletedSuccessfully"), False, 0)
+                    F.ShowDialog()
+                End If
                 ClearComponetns()
                 DisableControls()
                 Load_TreeSalesCard()
