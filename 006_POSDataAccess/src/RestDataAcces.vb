@@ -2435,6 +2435,8 @@ ORDER BY F_ID;
             oSqlDataAdapter.Dispose()
         Catch
             ReturnedValue = 0
+        Finally
+            oSqlConnection.Dispose()
         End Try
         Return ReturnedValue
     End Function
