@@ -93,6 +93,36 @@ Public Class POSBuissnesTests
                     End Sub)
     End Sub
 
+    ' An edit that drops the cake and adds 3 juices puts the cake back in stock and takes the juices out.
+    <Fact>
+    Public Sub EditedInvoiceReturnsADroppedLineToStockAndTakesAnAddedOne()
+        Exec("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_Price1, P_Unit_No, P_Current_Qnty, CompID, BranchID) VALUES " &
+             "(N'4101', N'4101', N'Tea', N'Tea', 5, 1, 10, 1, 1), (N'4102', N'4102', N'Cake', N'Cake', 12, 1, 10, 1, 1), (N'4103', N'4103', N'Juice', N'Juice', 2, 1, 10, 1, 1)")
+        fx.InFolder(Sub()
+                        Dim inv As New Invoice With {.iCompany_No = 1, .iBranch_No = 1, .iCashier_No = 1}
+                        Assert.Equal(1, inv.AddNew_SalveInv(Lines({"4101", "Tea", 2, 5}, {"4102", "Cake", 1, 12}), 1, 0, "", 0, 1, "", "", "0", "0", "0", 0, "", 0, 1, 100000, 0, "", "", "",
+                                                            False, "0", False, iPaymenttype:=1, OBranchNo:=1))
+                        Dim stock = Function(id As String) CDbl(fx.Scalar("SELECT P_Current_Qnty FROM Products WHERE P_ID = N'" & id & "'"))
+                        Dim cake = stock("4102"), juice = stock("4103")
+                        Dim edited = Lines({"4101", "Tea", 2, 5}, {"4103", "Juice", 3, 2})
+                        For Each c In {"TaxV", "ServicesV", "DiscountV"}
+                            edited.Columns.Add(c, GetType(Double))
+                            For Each r As DataRow In edited.Rows
+                                r(c) = 0
+                            Next
+                        Next
+                        Dim before As New DataTable()
+                        before.Columns.Add("Barcode")
+                        before.Columns.Add("Qty", GetType(Double))
+                        before.Rows.Add("4101", 2)
+                        before.Rows.Add("4102", 1)
+                        Dim edit As New Invoice With {.iCompany_No = 1, .iBranch_No = 1, .iCashier_No = 1, .iPaid_Value = 34, .iPayment_Value = 0}
+                        Assert.Equal(1, edit.Update_SalveInv(inv.iInv_No, edited, 1, 0, "", 0, 1, "", "", "0", "0", "0", 0, "", 0, before, 1, 1, "0", False))
+                        Assert.Equal(cake + 1, stock("4102"))
+                        Assert.Equal(juice - 3, stock("4103"))
+                    End Sub)
+    End Sub
+
     ' The licence check reads this point's row of AuthorityToUseTheProgram.
     Private Sub LicenceRow(values As String)
         Exec("DELETE FROM AuthorityToUseTheProgram; DELETE FROM Points_Informations; INSERT INTO Points_Informations (Point_ID) VALUES (1);" &
