@@ -123,6 +123,30 @@ Public Class POSBuissnesTests
                     End Sub)
     End Sub
 
+    ' An EBT line of an invoice edited as an EBT sale (payment type 11, customer 1000000) is saved without tax.
+    <Fact>
+    Public Sub EditedEbtSaleSavesItsEbtLineWithoutTax()
+        fx.InFolder(Sub()
+                        Dim inv As New Invoice With {.iCompany_No = 1, .iBranch_No = 1, .iCashier_No = 1}
+                        Assert.Equal(1, inv.AddNew_SalveInv(Lines({"4201", "Milk", 1, 3}), 1, 0, "", 0, 1, "", "", "0", "0", "0", 0, "", 0, 1, 100000, 0, "", "", "",
+                                                            False, "0", False, iPaymenttype:=1, OBranchNo:=1))
+                        Dim edited = Lines({"4201", "Milk", 1, 3})
+                        For Each c In {"TaxV", "ServicesV", "DiscountV"}
+                            edited.Columns.Add(c, GetType(Double))
+                            edited.Rows(0)(c) = 0
+                        Next
+                        edited.Columns.Add("EBT", GetType(Boolean))
+                        edited.Rows(0)("EBT") = True
+                        Dim before As New DataTable()
+                        before.Columns.Add("Barcode")
+                        before.Columns.Add("Qty", GetType(Double))
+                        before.Rows.Add("4201", 1)
+                        Dim edit As New Invoice With {.iCompany_No = 1, .iBranch_No = 1, .iCashier_No = 1, .iCustomer_No = 1000000, .ipayment_type_No = 11, .iPaid_Value = 3}
+                        Assert.Equal(1, edit.Update_SalveInv(inv.iInv_No, edited, 1, 0, "", 0, 1, "", "", "0", "0", "0", 0, "", 0, before, 1, 1, "0", False))
+                        Assert.Equal(0.0, CDbl(Invoice.GetInvoiceSlaveInformationByInvNO(inv.iInv_No, 1, 1).Rows(0)("Tax_Per")))
+                    End Sub)
+    End Sub
+
     ' The licence check reads this point's row of AuthorityToUseTheProgram.
     Private Sub LicenceRow(values As String)
         Exec("DELETE FROM AuthorityToUseTheProgram; DELETE FROM Points_Informations; INSERT INTO Points_Informations (Point_ID) VALUES (1);" &
