@@ -98,7 +98,7 @@ Partial Public Class InvoiceDataAcces
             oSqlDataAdapter.Fill(ds)
 
         Catch
-
+            Throw
 
         End Try
 
@@ -129,7 +129,7 @@ Partial Public Class InvoiceDataAcces
             oSqlDataAdapter.Fill(ds)
 
         Catch
-
+            Throw
 
         End Try
 
