@@ -5000,7 +5000,7 @@ BEGIN
     ORDER BY c.Cust_Name;
 END
 GO
--- Sales per customer between two dates (@Type: payment type, '' or -1 all, as the data layer sends ''; @Cust -1 all).
+-- Sales per customer between two dates (@Type: payment type, '' or -1 all; @Cust -1 all).
 CREATE PROCEDURE [dbo].[SP_InvoicCust] @date1 datetime = NULL, @date2 datetime = NULL, @Type nvarchar(20) = '', @Cust int = -1, @BranchNo int = -1
 AS
 BEGIN

@@ -195,6 +195,7 @@ FROM MasterInvoice WHERE MasterInvoice.Company_No = @CompID and MasterInvoice.Br
             Return DT
 
         Catch ex As Exception
+            Throw
 
         Finally
             SqlCommand.Dispose()
@@ -345,6 +346,7 @@ FROM MasterInvoice WHERE MasterInvoice.Company_No = @CompID and MasterInvoice.Br
             Return DT
 
         Catch ex As Exception
+            Throw
 
         Finally
             SqlCommand.Dispose()
@@ -380,7 +382,7 @@ FROM MasterInvoice WHERE MasterInvoice.Company_No = @CompID and MasterInvoice.Br
         sqlcommand.CommandText = "SP_InvoicCust"
         sqlcommand.Parameters.AddWithValue("@date1", date1)
         sqlcommand.Parameters.AddWithValue("@date2", date12)
-        sqlcommand.Parameters.AddWithValue("@Type", "")
+        sqlcommand.Parameters.AddWithValue("@Type", PaymentType)
 
         sqlcommand.Parameters.AddWithValue("@Cust", Cust)
         sqlcommand.Parameters.AddWithValue("@BranchNo", BranchNo)
@@ -443,7 +445,7 @@ FROM MasterInvoice WHERE MasterInvoice.Company_No = @CompID and MasterInvoice.Br
             MainConnection.Open()
             SqlComm.ExecuteNonQuery()
         Catch ex As Exception
-
+            Throw
         Finally
             If MainConnection.State = ConnectionState.Open Then
                 MainConnection.Close()
