@@ -60,6 +60,7 @@ Partial Public Class SalesReportMakerDataAcces
             sda.Dispose()
             Return dt
         Catch ex As Exception
+            Throw
 
         End Try
 
@@ -228,7 +229,7 @@ Partial Public Class SalesReportMakerDataAcces
         Dim cmd As New SqlCommand
         cmd.Connection = con
         cmd.CommandType = CommandType.Text
-        cmd.CommandText = " delete from MasterInvoice where Invoice_No=@Inv and BranchNo= @BranchNo"
+        cmd.CommandText = " delete from MasterInvoice where Invoice_No=@Inv and Branch_No= @BranchNo"
         cmd.Parameters.AddWithValue("@BranchNo", BranchNo)
         cmd.Parameters.AddWithValue("@Inv", Inv)
         Try
@@ -367,7 +368,7 @@ Partial Public Class SalesReportMakerDataAcces
 
             End If
 
-            cmd.Parameters.AddWithValue("@BranchNo", 0)
+            cmd.Parameters.AddWithValue("@BranchNo", BranchNo)
             ' The timeout is in seconds and is set longer than the other queries use.
             cmd.CommandTimeout = 1000
             sda.SelectCommand = cmd
