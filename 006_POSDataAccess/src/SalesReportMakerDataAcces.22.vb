@@ -107,7 +107,7 @@ WHERE
             Dr = Com.ExecuteReader
             If Dr.HasRows Then
                 If Dr.Read Then
-                    ' Column 0 is never read. Column 1 feeds the value total and column 2 the
+                    ' Column 0 is never read. Column 1 feeds both the value total and the
                     ' with-tax total.
                     If Not IsDBNull(Dr(1)) Then
                         TotalReturnsVisaValue += Dr(1).ToString
@@ -116,8 +116,8 @@ WHERE
 
                     End If
 
-                    If Not IsDBNull(Dr(2)) Then
-                        TotalReturnsVisaValueWithTax += Dr(2).ToString
+                    If Not IsDBNull(Dr(1)) Then
+                        TotalReturnsVisaValueWithTax += Dr(1).ToString
                     Else
                         TotalReturnsVisaValueWithTax += 0
                     End If
