@@ -93,6 +93,11 @@ Partial Public Class SalesReportMakerDataAcces
             Nocash = 0
             NoVisa = 0
             NoMaster = 0
+            NoAmerica = 0
+        Finally
+            MyCmd.Dispose()
+            MyCon.Dispose()
+            MyAdp.Dispose()
         End Try
     End Function
 
@@ -235,23 +240,23 @@ Partial Public Class SalesReportMakerDataAcces
              " CASE WHEN Master_Value <> 0 THEN  (SELECT  ADesc FROM PaymentsTypes WHERE  Pymnt_Type_ID = 4) ELSE " & "'" & "" & "'" & " END AS AMaster, CASE WHEN Cheque_Value <> 0 THEN " &
              " (SELECT ADesc FROM PaymentsTypes WHERE  Pymnt_Type_ID = 5) ELSE " & "'" & "" & "'" & " END AS ACheque, " &
              " CASE WHEN Gift_Voucher_Value <> 0 THEN (SELECT ADesc FROM PaymentsTypes WHERE Pymnt_Type_ID = 6) ELSE " & "'" & "" & "'" & " END AS AGift, " &
-             " CASE WHEN Credit_Value <> 0 THEN  (SELECT EDesc FROM PaymentsTypes WHERE  Pymnt_Type_ID = 7) ELSE " & "'" & "" & "'" & " END AS ACredit, " &
+             " CASE WHEN Credit_Value <> 0 THEN  (SELECT ADesc FROM PaymentsTypes WHERE  Pymnt_Type_ID = 7) ELSE " & "'" & "" & "'" & " END AS ACredit, " &
              " CASE WHEN AmericanExpress_value <> 0 THEN (SELECT ADesc FROM PaymentsTypes WHERE Pymnt_Type_ID = 10) ELSE " & "'" & "" & "'" & " END AS AAmericanExpress, " &
              " CASE WHEN FoodStamp <> 0 THEN (SELECT ADesc FROM PaymentsTypes WHERE Pymnt_Type_ID = 11) ELSE " & "'" & "" & "'" & " END AS AFoodStamp, " &
              " CASE WHEN DiscoverdCard <> 0 THEN (SELECT ADesc FROM PaymentsTypes WHERE Pymnt_Type_ID = 12) ELSE " & "'" & "" & "'" & " END AS ADiscoverdCard, " &
              " CASE WHEN Cash_Value <> 0 THEN (SELECT EDesc FROM PaymentsTypes WHERE  Pymnt_Type_ID = 2) ELSE " & "'" & "" & "'" & " END AS ECash, CASE WHEN Visa_Value <> 0 THEN (SELECT EDesc FROM PaymentsTypes WHERE  Pymnt_Type_ID = 3) ELSE " & "'" & "" & "'" & " END AS EVisa, " &
-             " CASE WHEN Master_Value <> 0 THEN  (SELECT  EDesc FROM PaymentsTypes WHERE  Pymnt_Type_ID = 4) ELSE " & "'" & "" & "'" & " END AS EMaster, CASE WHEN Cheque_Value > 0 THEN " &
+             " CASE WHEN Master_Value <> 0 THEN  (SELECT  EDesc FROM PaymentsTypes WHERE  Pymnt_Type_ID = 4) ELSE " & "'" & "" & "'" & " END AS EMaster, CASE WHEN Cheque_Value <> 0 THEN " &
              " (SELECT EDesc FROM PaymentsTypes WHERE  Pymnt_Type_ID = 5) ELSE " & "'" & "" & "'" & " END AS ECheque, " &
              " CASE WHEN Gift_Voucher_Value <> 0 THEN (SELECT EDesc FROM PaymentsTypes WHERE Pymnt_Type_ID = 6) ELSE " & "'" & "" & "'" & " END AS EGift, " &
              " CASE WHEN Credit_Value <> 0 THEN  (SELECT EDesc FROM PaymentsTypes WHERE  Pymnt_Type_ID = 7) ELSE " & "'" & "" & "'" & " END AS ECredit, " &
-             " CASE WHEN AmericanExpress_value <> 0 THEN (SELECT ADesc FROM PaymentsTypes WHERE Pymnt_Type_ID = 10) ELSE " & "'" & "" & "'" & " END AS EAmericanExpress, " &
-             " CASE WHEN FoodStamp <> 0 THEN (SELECT ADesc FROM PaymentsTypes WHERE Pymnt_Type_ID = 11) ELSE " & "'" & "" & "'" & " END AS EFoodStamp, " &
-             " CASE WHEN DiscoverdCard <> 0 THEN (SELECT ADesc FROM PaymentsTypes WHERE Pymnt_Type_ID =12) ELSE " & "'" & "" & "'" & " END AS EDiscoverdCard " &
+             " CASE WHEN AmericanExpress_value <> 0 THEN (SELECT EDesc FROM PaymentsTypes WHERE Pymnt_Type_ID = 10) ELSE " & "'" & "" & "'" & " END AS EAmericanExpress, " &
+             " CASE WHEN FoodStamp <> 0 THEN (SELECT EDesc FROM PaymentsTypes WHERE Pymnt_Type_ID = 11) ELSE " & "'" & "" & "'" & " END AS EFoodStamp, " &
+             " CASE WHEN DiscoverdCard <> 0 THEN (SELECT EDesc FROM PaymentsTypes WHERE Pymnt_Type_ID =12) ELSE " & "'" & "" & "'" & " END AS EDiscoverdCard " &
              " FROM MasterInvoice INNER JOIN " &
              " PaymentsTypes ON MasterInvoice.payment_type_No = PaymentsTypes.Pymnt_Type_ID INNER JOIN " &
              " Company_Informations ON dbo.MasterInvoice.Company_No = dbo.Company_Informations.Comp_ID 
                 INNER JOIN " &
-             " MixPayment ON MasterInvoice.Invoice_No = MixPayment.Inv_No  and  MixPayment.Branch_No = MasterInvoice.Branch_No " &
+             " MixPayments ON MasterInvoice.Invoice_No = MixPayments.Inv_No  and  MixPayments.BranchID = MasterInvoice.Branch_No " &
                "  WHERE(MasterInvoice.payment_type_No = 8)and(MasterInvoice.Sell_Time >= @Start_Sell_Time) AND (MasterInvoice.Sell_Time <= @End_Sell_Time) and (MasterInvoice.Branch_No = @BranchNo or @BranchNo = -1)  "
 
         If Not StartTime.ToString.Trim = ":" Then
@@ -303,8 +308,7 @@ Partial Public Class SalesReportMakerDataAcces
 
         Dim My_DataTable As DataTable = New DataTable
 
-        ' If anything fails, the empty Catch falls through to the end of the function and the
-        ' result is Nothing.
+        ' If anything fails, the Catch passes the exception on to the caller.
         Try
             MyCmd.CommandText = cmd
             MyCmd.CommandTimeout = 360
@@ -313,7 +317,7 @@ Partial Public Class SalesReportMakerDataAcces
             Return My_DataTable
 
         Catch ex As Exception
-
+            Throw
         Finally
             MyCmd.Dispose()
             MyCon.Dispose()
