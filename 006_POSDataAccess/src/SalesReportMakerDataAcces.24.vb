@@ -50,11 +50,11 @@ MR.Return_Time >= @Start_Sell_Time AND MR.Return_Time <= @End_Sell_Time and
         SUM(
             CASE 
                 WHEN MP.Payment_Type IN (1, 2) 
-                THEN MP.Payment_Value + ISNULL(RP.ReturnPaymentValue, 0)
+                THEN MP.Payment_Value
                 ELSE 0 
             END
         ), 0
-    ) AS SumCashMulti,
+    ) + ISNULL((SELECT SUM(RP2.ReturnPaymentValue) FROM ReturnPayments RP2), 0) AS SumCashMulti,
 
     ISNULL(
         SUM(
@@ -137,7 +137,7 @@ AND MP.Payment_Type IN (1,2,3,4,10,11,12)
         ' "Select All" disables the tax filter; any other value is a percentage, so 15 is sent as
         ' 0.15.
         If (Not TaxPer = "Select All") Then
-            Sql_Qur = Sql_Qur & (" AND (SlaveInv.Tax_Per = @TaxPer) ")
+            Sql_Qur = Sql_Qur & (" AND EXISTS (SELECT 1 FROM SlaveInv WHERE SlaveInv.Inv_No = MI.Invoice_No AND SlaveInv.CompID = MI.Company_no AND SlaveInv.BranchNo = MI.Branch_No AND SlaveInv.Tax_Per = @TaxPer) ")
             Cmd.Parameters.AddWithValue("@TaxPer", TaxPer * 0.01)
         End If
 
@@ -183,7 +183,7 @@ AND MP.Payment_Type IN (1,2,3,4,10,11,12)
         Cmd.Connection = Con
         ' The join to SlaveInv gives one row per invoice line; DISTINCT keeps a payment from being
         ' counted once per line.
-        Sql_Qur = " select DISTINCT MixPayment.Payment_Value as Payment_Value   From MixPayment      " _
+        Sql_Qur = " select DISTINCT MixPayment.Inv_No, MixPayment.CompID, MixPayment.BranchID, MixPayment.PayID, MixPayment.Payment_Value as Payment_Value   From MixPayment      " _
            & "INNER JOIN MasterInvoice ON MasterInvoice.Invoice_No = MixPayment.Inv_No  and MixPayment.CompID = MasterInvoice.Company_No and  MixPayment.BranchID = MasterInvoice.Branch_No    " _
             & " inner Join SlaveInv On SlaveInv.Inv_No=MasterInvoice.Invoice_No and MixPayment.CompID = SlaveInv.CompID and  MixPayment.BranchID = SlaveInv.BranchNo     " _
            & " WHERE(MasterInvoice.Sell_Time >= @Start_Sell_Time) And (MasterInvoice.Sell_Time <= @End_Sell_Time)     And (MasterInvoice.Branch_No = @BranchNo Or @BranchNo = -1) And (MasterInvoice.payment_type_No = 8) "
@@ -279,7 +279,7 @@ AND MP.Payment_Type IN (1,2,3,4,10,11,12)
         Dim Sum_Value As Double = 0.0
         Cmd.Connection = Con
         ' The type-2 condition is part of the base query, so every later AND clause adds to it.
-        Sql_Qur = " select DISTINCT MixPayment.Payment_Value as Payment_Value   From MixPayment      " _
+        Sql_Qur = " select DISTINCT MixPayment.Inv_No, MixPayment.CompID, MixPayment.BranchID, MixPayment.PayID, MixPayment.Payment_Value as Payment_Value   From MixPayment      " _
            & "INNER JOIN MasterInvoice ON MasterInvoice.Invoice_No = MixPayment.Inv_No and MixPayment.CompID= MasterInvoice.Company_No and  MixPayment.BranchID = MasterInvoice.Branch_No    " _
             & " inner Join SlaveInv On SlaveInv.Inv_No=MasterInvoice.Invoice_No  and MixPayment.CompID = SlaveInv.CompID and  MixPayment.BranchID= SlaveInv.BranchNo    " _
            & " WHERE(MasterInvoice.Sell_Time >= @Start_Sell_Time) And (MasterInvoice.Sell_Time <= @End_Sell_Time)     And (MasterInvoice.Branch_No = @BranchNo Or @BranchNo = -1) And (MasterInvoice.payment_type_No = 8) " & "AND (MixPayment.Payment_Type = 2 )  "
