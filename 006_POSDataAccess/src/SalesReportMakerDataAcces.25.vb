@@ -124,8 +124,7 @@ Partial Public Class SalesReportMakerDataAcces
     End Function
 
     ''' <summary>
-    ''' ChkGroupSales picks the averaged procedure. On any exception the Catch falls through, and
-    ''' the function returns Nothing.
+    ''' ChkGroupSales picks the averaged procedure. Any exception is passed on to the caller.
     ''' </summary>
     Public Shared Function SelectGet_ReportOfGropSalesNew(ByVal StartDate, ByVal EndDate, StarTime, EndTime, ByVal SubCate, StoreNo, BranchNo, Tax_Per, ChkGroupSales) As DataTable
         Dim MyConnection As New SqlConnection(ConStr)
@@ -168,7 +167,7 @@ Partial Public Class SalesReportMakerDataAcces
             MyDataAdp.Fill(MyDataTable)
             Return MyDataTable
         Catch ex As Exception
-
+            Throw
         Finally
             MyCommand.Dispose()
             MyConnection.Dispose()
@@ -296,7 +295,7 @@ Partial Public Class SalesReportMakerDataAcces
                                 "SUM((Sell_Price * Discount_Per) * SlaveInv.Qty ) AS SumDiscount  From MasterInvoice INNER Join " & _
                                 " SlaveInv ON MasterInvoice.Invoice_No = SlaveInv.Inv_No And MasterInvoice.point_No = SlaveInv.POSNo And " & _
                                 " MasterInvoice.point_No = SlaveInv.POSNo And MasterInvoice.Branch_No = SlaveInv.BranchNo And MasterInvoice.Branch_No = SlaveInv.BranchNo " & _
-                                " WHERE(MasterInvoice.Sell_Time >= @StartDate) AND (MasterInvoice.Sell_Time <=@EndDate) " & _
+                                " WHERE(MasterInvoice.Sell_Time >= @StartDate) AND (MasterInvoice.Sell_Time <=@EndDate) AND (MasterInvoice.Branch_No =@BranchNo OR @BranchNo=-1 ) " & _
                                 " GROUP BY dbo.SlaveInv.Discount_Per " & _
                                 " INSERT INTO #TT SELECT  " & _
                                 " dbo.SlaveReturnsProduct.Discount_Per * 100 AS Discount_Per, COUNT(SlaveReturnsProduct.Discount_Per) *-1 AS NoDiscount, " & _
@@ -304,7 +303,7 @@ Partial Public Class SalesReportMakerDataAcces
                                 " From MasterReturnsProduct INNER Join " & _
                                 " SlaveReturnsProduct ON MasterReturnsProduct.Master_No = SlaveReturnsProduct.Slave_No And MasterReturnsProduct.Master_No = SlaveReturnsProduct.Slave_No And MasterReturnsProduct.point_No = SlaveReturnsProduct.POSNo And " & _
                                 " MasterReturnsProduct.point_No = SlaveReturnsProduct.POSNo And MasterReturnsProduct.Branch_No = SlaveReturnsProduct.BranchNo And MasterReturnsProduct.Branch_No = SlaveReturnsProduct.BranchNo " & _
-                                " WHERE(MasterReturnsProduct.Return_Time >= @StartDate) AND (MasterReturnsProduct.Return_Time <=@EndDate) " & _
+                                " WHERE(MasterReturnsProduct.Return_Time >= @StartDate) AND (MasterReturnsProduct.Return_Time <=@EndDate) AND (MasterReturnsProduct.Branch_No =@BranchNo OR @BranchNo=-1 ) " & _
                                 " GROUP BY SlaveReturnsProduct.Discount_Per " & _
                                 " SELECT Discount_Per,SUM(NoDiscount) AS NoDiscount , SUM(SumDiscount) AS SumDiscount FROM #TT GROUP BY Discount_Per DROP TABLE #TT"
 
@@ -341,7 +340,7 @@ Partial Public Class SalesReportMakerDataAcces
                                 " From MasterReturnsProduct INNER Join " & _
                                 " SlaveReturnsProduct ON MasterReturnsProduct.Master_No = SlaveReturnsProduct.Slave_No And MasterReturnsProduct.Master_No = SlaveReturnsProduct.Slave_No And MasterReturnsProduct.point_No = SlaveReturnsProduct.POSNo And " & _
                                 " MasterReturnsProduct.point_No = SlaveReturnsProduct.POSNo And MasterReturnsProduct.Branch_No = SlaveReturnsProduct.BranchNo And MasterReturnsProduct.Branch_No = SlaveReturnsProduct.BranchNo " & _
-                                " WHERE(MasterReturnsProduct.Return_Time >= @StartDate) AND (MasterReturnsProduct.Return_Time <=@EndDate) " & _
+                                " WHERE(MasterReturnsProduct.Return_Time >= @StartDate) AND (MasterReturnsProduct.Return_Time <=@EndDate) AND (MasterReturnsProduct.Branch_No =@BranchNo OR @BranchNo=-1 ) " & _
                                 " GROUP BY SlaveReturnsProduct.Service_Per " & _
                                 " SELECT Discount_Per,SUM(NoDiscount) AS NoDiscount , SUM(SumDiscount) AS SumDiscount FROM #TT GROUP BY Discount_Per DROP TABLE #TT"
 
