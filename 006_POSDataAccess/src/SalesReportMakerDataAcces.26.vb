@@ -230,7 +230,7 @@ FROM   MasterInvoice INNER JOIN
         ' A value of -1 means no product filter. The clause is appended as another AND term, so
         ' every query text above must end with its WHERE condition.
         If sConditionItemBarcode <> -1 Then
-            strSql &= " AND (Products.P_ID = @Item_Barcode)"
+            strSql &= " AND EXISTS (SELECT 1 FROM Products WHERE Products.P_Barcode = SlaveInv.Item_Barcode AND Products.P_ID = @Item_Barcode)"
             command.Parameters.AddWithValue("@Item_Barcode", sConditionItemBarcode)
         End If
 
@@ -380,6 +380,7 @@ FROM   MasterInvoice INNER JOIN
         command.Parameters.AddWithValue("@P_Barcode", Barcode)
         command.Parameters.AddWithValue("@BranchID", BranchID)
         command.Parameters.AddWithValue("@CompID", CompID)
+        command.CommandText = strSql
         sqlSelectCommand.SelectCommand = command
         Dim DtCheck As New DataTable
         sqlSelectCommand.Fill(DtCheck)
@@ -418,6 +419,8 @@ FROM   MasterInvoice INNER JOIN
             Return TempDT
         Catch ex As Exception
 
+        Finally
+            connstr.Dispose()
         End Try
     End Function
     ''' <summary>
@@ -449,6 +452,8 @@ FROM   MasterInvoice INNER JOIN
             Return TempDT
         Catch ex As Exception
 
+        Finally
+            connstr.Dispose()
         End Try
     End Function
 
@@ -490,6 +495,8 @@ FROM   MasterInvoice INNER JOIN
         Catch ex As Exception
 
 
+        Finally
+            Connstr.Dispose()
         End Try
     End Function
 
