@@ -19,12 +19,12 @@ Partial Public Class SalesReportMakerDataAcces
         Cmd.Connection = Cn
 
         ' SlaveInv and Products add one row per line item. DISTINCT collapses these back to one
-        ' row per invoice. When @BranchID is -1, IPAddress and DBName come from the first Branchs
-        ' row found.
+        ' row per invoice. IPAddress and DBName come from the Branchs row of the invoice's own
+        ' branch.
         Cmd.CommandText = "  Select DISTINCT MasterInvoice.Branch_No, MasterInvoice.Invoice_No,   MasterInvoice.Sell_Date,MasterInvoice.QR_Code,CONVERT(nvarchar(15), MasterInvoice.Sell_Time, 8) As Sell_Time, Users.User_Full_Name, 
                                         Customers.Cust_Name, MasterInvoice.Paid_Value,point_No,CardType,payment_type_No , 
-                                        ISNULL((SELECT Top 1  IPAdress  FROM  [Branchs]  where Branchs.BranchNo = @BranchID or @BranchID =-1),'')  as IPAddress , 
-                                        ISNULL((SELECT Top 1  DBName  FROM  [Branchs] where Branchs.BranchNo = @BranchID or @BranchID =-1  ),'')  as DBName   ,ISNULL((SELECT EDesc FROM PaymentsTypes where PaymentsTypes.Pymnt_Type_ID = payment_type_No ),'') as PaymentType 
+                                        ISNULL((SELECT Top 1  IPAdress  FROM  [Branchs]  where Branchs.BranchNo = MasterInvoice.Branch_No),'')  as IPAddress , 
+                                        ISNULL((SELECT Top 1  DBName  FROM  [Branchs] where Branchs.BranchNo = MasterInvoice.Branch_No  ),'')  as DBName   ,ISNULL((SELECT EDesc FROM PaymentsTypes where PaymentsTypes.Pymnt_Type_ID = payment_type_No ),'') as PaymentType 
                                         FROM MasterInvoice 
                                         INNER JOIN  Users On MasterInvoice.Cashier_No = Users.Users_ID and MasterInvoice.Company_No =Users.CompID and  MasterInvoice.Branch_No =Users.BranchID  
                                         INNER JOIN  Customers On MasterInvoice.Customer_No = Customers.Cust_ID and MasterInvoice.Company_No =Customers.CompID   
@@ -40,9 +40,9 @@ Partial Public Class SalesReportMakerDataAcces
         End If
 
 
-        ' An empty end time becomes 23:59 of EndDate, with no seconds part.
+        ' An empty end time becomes 23:59:59 of EndDate.
         If EndTime.ToString.Trim = "" Then
-            Cmd.Parameters.AddWithValue("@End_Sell_Time", CDate(EndDate & " " & "23:59"))
+            Cmd.Parameters.AddWithValue("@End_Sell_Time", CDate(EndDate & " " & "23:59:59"))
         Else
             Cmd.Parameters.AddWithValue("@End_Sell_Time", CDate(EndDate & " " & EndTime))
         End If
@@ -68,7 +68,7 @@ Partial Public Class SalesReportMakerDataAcces
                     Cmd.CommandText &= " And (MasterInvoice.payment_type_No = @payment_type_No) "
                     Cmd.Parameters.AddWithValue("@payment_type_No", payment_type_No)
                 Else
-                    Cmd.CommandText &= "And (MasterInvoice.Tax_free_Card_No Is Not NULL)"
+                    Cmd.CommandText &= " And (MasterInvoice.Tax_free_Card_No Is Not NULL)"
                 End If
             End If
         End If
@@ -86,7 +86,7 @@ Partial Public Class SalesReportMakerDataAcces
         End If
 
         If Not CarNumber.Equals("") AndAlso Not CarNumber = -1 Then
-            Cmd.CommandText &= " And (SlaveInv.Cust_CarNumber >= @Cust_CarNumber) "
+            Cmd.CommandText &= " And (SlaveInv.Cust_CarNumber = @Cust_CarNumber) "
             Cmd.Parameters.AddWithValue("@Cust_CarNumber", CarNumber)
         End If
 
@@ -151,8 +151,7 @@ INNER JOIN CustomersGroups ON Customers.Cust_Grp_No = CustomersGroups.Cust_Group
             Cmd.Parameters.AddWithValue("@Order_Type", Order_Type)
         End If
 
-        ' This is always appended. @BranchID is also used by the IPAddress and DBName subqueries,
-        ' so the parameter must exist even for all branches (-1).
+        ' This is always appended, so the @BranchID parameter exists even for all branches (-1).
         Cmd.CommandText &= " And (MasterInvoice.Branch_No= @BranchID or @BranchID =-1 )"
         Cmd.Parameters.AddWithValue("@BranchID", BranchID)
 
@@ -177,6 +176,7 @@ INNER JOIN CustomersGroups ON Customers.Cust_Grp_No = CustomersGroups.Cust_Group
             Return Dt
 
         Catch ex As Exception
+            Throw
         Finally
             Cmd.Dispose()
             Cn.Dispose()
@@ -237,7 +237,7 @@ point_No,CardType,payment_type_No ,Branch_No  FROM MasterInvoice  WHERE (Sell_Ti
         End If
 
         If Not CarNumber = "" Then
-            StrSQL &= " AND (SlaveInv.Cust_CarNumber >= @Cust_CarNumber) "
+            StrSQL &= " AND EXISTS (SELECT 1 FROM SlaveInv WHERE SlaveInv.Inv_No = MasterInvoice.Invoice_No AND SlaveInv.POSNo = MasterInvoice.point_No AND SlaveInv.BranchNo = MasterInvoice.Branch_No AND SlaveInv.Cust_CarNumber = @Cust_CarNumber) "
             Cmd.Parameters.AddWithValue("@Cust_CarNumber", CarNumber)
         End If
 
@@ -280,7 +280,7 @@ point_No,CardType,payment_type_No ,Branch_No  FROM MasterInvoice  WHERE (Sell_Ti
             Return Dt
 
         Catch ex As Exception
-
+            Throw
         Finally
             Cmd.Dispose()
             Cn.Dispose()
