@@ -90,7 +90,7 @@ Partial Public Class SalesReportMakerDataAcces
                      "            and Users.CompID = MasterInvoice.Company_No and Users.BranchID = MasterInvoice.Branch_No" & vbCrLf &
                      "            INNER JOIN  dbo.Customers ON dbo.MasterInvoice.Customer_No = dbo.Customers.Cust_ID " & vbCrLf &
                      "            and Customers.CompID = MasterInvoice.Company_No and Customers.BranchID = MasterInvoice.Branch_No" & vbCrLf &
-                     "            INNER JOIN  dbo.SlaveInv ON dbo.MasterInvoice.Invoice_No = dbo.SlaveInv.Inv_No AND dbo.MasterInvoice.point_No = dbo.SlaveInv.POSNo " & vbCrLf &
+                     "            INNER JOIN  dbo.SlaveInv ON dbo.MasterInvoice.Invoice_No = dbo.SlaveInv.Inv_No AND dbo.MasterInvoice.point_No = dbo.SlaveInv.POSNo AND dbo.MasterInvoice.Branch_No = dbo.SlaveInv.BranchNo " & vbCrLf &
                      "            INNER JOIN  dbo.PaymentsTypes ON dbo.MasterInvoice.payment_type_No = dbo.PaymentsTypes.Pymnt_Type_ID" & vbCrLf &
                      "            INNER JOIN  dbo.Units ON dbo.SlaveInv.Unit_Price = dbo.Units.Unit_ID " & vbCrLf &
                      "            INNER JOIN  dbo.Company_Informations ON dbo.MasterInvoice.Company_No = dbo.Company_Informations.Comp_ID " & vbCrLf &
@@ -111,7 +111,7 @@ Partial Public Class SalesReportMakerDataAcces
 
         If point_No <> -1 Then
             CmdText &= "AND (MasterInvoice.point_No = @point_No)"
-            Cmd.Parameters.AddWithValue("@point_No", GetPos(CompID, BranchID))
+            Cmd.Parameters.AddWithValue("@point_No", point_No)
         End If
 
         If sConditionTax <> "Select All" Then
@@ -129,7 +129,7 @@ Partial Public Class SalesReportMakerDataAcces
                 Cmd.Parameters.AddWithValue("@Sub_Cat_ID", Sub_Cat_ID)
 
             End If
-            If sConditionItemBarcode <> -1 Then
+            If sConditionItemBarcode <> "-1" Then
                 CmdText &= "AND (SlaveInv.Item_Barcode = @Item_Barcode) "
                 Cmd.Parameters.AddWithValue("@Item_Barcode", sConditionItemBarcode)
             End If
