@@ -34,11 +34,11 @@ Partial Public Class SalesReportMakerDataAcces
         Adt.SelectCommand = Com
         Dim Dt As New DataTable
         Try
-            ' Any error is caught here, and the function then returns Nothing.
+            ' Any error is passed on to the caller.
             Adt.Fill(Dt)
             Return Dt
         Catch ex As Exception
-
+            Throw
         Finally
             Com.Dispose()
             Con.Dispose()
