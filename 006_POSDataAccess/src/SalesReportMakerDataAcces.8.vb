@@ -44,7 +44,7 @@ Partial Public Class SalesReportMakerDataAcces
             If StartTime.ToString.Trim <> ":" Then
                 sqlcomm.Parameters.AddWithValue("@StartTime", Convert.ToDateTime(StartDate & " " & StartTime))
             Else
-                sqlcomm.Parameters.AddWithValue("@StartTime", Convert.ToDateTime(StartDate & " 00:00:59"))
+                sqlcomm.Parameters.AddWithValue("@StartTime", Convert.ToDateTime(StartDate & " 00:00"))
             End If
             If EndTime.ToString.Trim <> ":" Then
                 sqlcomm.Parameters.AddWithValue("@EndTime", Convert.ToDateTime(EndDate & " " & EndTime))
@@ -200,7 +200,7 @@ Partial Public Class SalesReportMakerDataAcces
             Call SDA.Fill(dt)
             dtAllMasterWastedAndSample = dt
         Catch ex As Exception
-
+            Throw
         Finally
             Call sqlcomm.Dispose()
             Call sqlconn.Dispose()
@@ -259,7 +259,7 @@ Partial Public Class SalesReportMakerDataAcces
             Call SDA.Fill(dt)
             dtGetSlaveWastedAndSampleInformation = dt
         Catch ex As Exception
-
+            Throw
         Finally
             Call sqlcomm.Dispose()
             Call sqlconn.Dispose()
@@ -292,8 +292,9 @@ Partial Public Class SalesReportMakerDataAcces
                     "INNER JOIN  SlaveWastedAndSample ON MasterWastedAndSample.Master_No = SlaveWastedAndSample.Master_No AND  " & vbCrLf &
                     "MasterWastedAndSample.MasterWS_Type = SlaveWastedAndSample.MasterWS_Type " & vbCrLf &
                     "INNER JOIN  MasterWS_Type ON MasterWS_Type.MasterWS_ID = MasterWastedAndSample.MasterWS_Type  " & vbCrLf &
-                    "INNER JOIN  Users ON MasterWastedAndSample.Cashier_No = Users.Users_ID  " & vbCrLf &
+                    "INNER JOIN  Users ON MasterWastedAndSample.Cashier_No = Users.Users_ID and MasterWastedAndSample.Company_No=Users.CompID and MasterWastedAndSample.Branch_No=Users.BranchID " & vbCrLf &
                     "INNER JOIN Points_Informations ON Points_Informations.Point_ID = MasterWastedAndSample.point_No  " & vbCrLf &
+                    "and MasterWastedAndSample.Company_No=Points_Informations.CompID and MasterWastedAndSample.Branch_No=Points_Informations.BranchID " & vbCrLf &
                     "INNER JOIN  Company_Informations ON MasterWastedAndSample.Company_No = Company_Informations.Comp_ID " & vbCrLf &
                     " WHERE(MasterWastedAndSample.Sell_Time >= @Start_Sell_Time) And (MasterWastedAndSample.Sell_Time <= @End_Sell_Time) " & vbCrLf &
                     "and MasterWastedAndSample.Company_No= @CompID and MasterWastedAndSample.Branch_No = @BranchID  " & vbCrLf
@@ -351,7 +352,7 @@ Partial Public Class SalesReportMakerDataAcces
             Call SDA.Fill(dt)
             dtAllMasterWastedAndSampleInformationForReport = dt
         Catch ex As Exception
-
+            Throw
         Finally
             Call sqlcomm.Dispose()
             Call sqlconn.Dispose()
