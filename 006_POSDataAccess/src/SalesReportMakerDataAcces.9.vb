@@ -42,7 +42,7 @@ Partial Public Class SalesReportMakerDataAcces
         End If
 
         ' -1 or DBNull means every payment type.
-        If payment_type_No <> -1 AndAlso (Not payment_type_No.Equals(DBNull.Value)) Then
+        If (Not payment_type_No.Equals(DBNull.Value)) AndAlso payment_type_No <> -1 Then
             ' Tax-free sales are matched by a card number being present, not by payment_type_No.
             If payment_type_No <> SalesReportMaker_CustomerCarsDataAcces.PaymentsTypes.Tax_Free Then
                 Stmnt += " AND (INEER.payment_type_No = @payment_type_No) "
@@ -52,7 +52,7 @@ Partial Public Class SalesReportMakerDataAcces
             End If
         End If
 
-        If EndDiscount_Per <> -1 And Not EndDiscount_Per >= 0 Then
+        If EndDiscount_Per <> -1 And Not EndDiscount_Per <= 0 Then
 
             Stmnt += " AND (SlaveInv.Discount_Per <= @EndDiscount_Per) "
             comm.Parameters.AddWithValue("@EndDiscount_Per", EndDiscount_Per)
@@ -114,9 +114,10 @@ Partial Public Class SalesReportMakerDataAcces
             ' Fill opens and closes the connection itself, so no Open call is needed here.
             dataAdapter.Fill(DT)
 
-            ' Any exception is swallowed, and the function then returns Nothing.
+            ' Any exception is passed on to the caller.
             Return DT
         Catch ex As Exception
+            Throw
 
         Finally
 
@@ -320,13 +321,14 @@ Partial Public Class SalesReportMakerDataAcces
             End If
 
         Catch ex As Exception
+            Throw
         Finally
             sqlcon.Close()
             comm.Dispose()
             sqlcon.Dispose()
         End Try
-        ' This runs after the Finally has closed the connection, and it also runs when the query
-        ' above threw.
+        ' This runs after the Finally has closed the connection, and only when the query above
+        ' succeeded.
         CriditReturn = GetCriditReturn(StartDate, EndDate, StarTime, EndTime, TotalRetuensProfit, TotalReturnsValue, TotalReturnsValueWithTax, TotalReturnCost, CashierID, WithTax, SalePriceType, StoreNo)
         ' TotalRetuensProfit may hold the reader's string, and adding the Double converts it to a
         ' number through late binding.
