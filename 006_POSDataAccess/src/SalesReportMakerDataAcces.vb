@@ -71,6 +71,7 @@ Partial Public Class SalesReportMakerDataAcces
             Return dt
 
         Catch ex As Exception
+            Conn.Dispose()
 
         End Try
     End Function
@@ -131,8 +132,8 @@ Partial Public Class SalesReportMakerDataAcces
             ' The Date goes through the current culture to a string and back, so this gives the
             ' same day at 00:00 and 23:59. The SQL compares only the date part, so both boundary
             ' days are included whole.
-            Cmd.Parameters.AddWithValue("@DateFrom", Convert.ToDateTime(DateFrom & " 00:00"))
-            Cmd.Parameters.AddWithValue("@DateTo", Convert.ToDateTime(DateTo & " 23:59"))
+            Cmd.Parameters.AddWithValue("@DateFrom", Convert.ToDateTime(DateFrom.Date & " 00:00"))
+            Cmd.Parameters.AddWithValue("@DateTo", Convert.ToDateTime(DateTo.Date & " 23:59"))
             Dim dtSaleServer1 As New DataTable
             Da.Fill(dtSaleServer1)
             Cmd.Dispose()
@@ -141,6 +142,7 @@ Partial Public Class SalesReportMakerDataAcces
             Return dtSaleServer1
 
         Catch ex As Exception
+            ConnServer.Dispose()
 
         End Try
     End Function
@@ -330,13 +332,12 @@ Partial Public Class SalesReportMakerDataAcces
             Cmd.Connection = Conn
             Cmd.CommandType = CommandType.Text
 
-            ' DaySalesHour is a permanent table, created and dropped in the same batch. If it
-            ' already exists when the batch starts, SELECT INTO fails and the function returns
-            ' Nothing. The table holds every item for the outlet and range, and the barcode and
+            ' #DaySalesHour is a temporary table scoped to this connection's session, created and
+            ' dropped in the same batch. The table holds every item for the outlet and range, and the barcode and
             ' item filter is applied only when reading it back.
             SqlStr = "  Select  trans_date As Date, substring(trans_time,1,2)As Sale_hours, SUM(quantity) As Sum_Qty,Test_SalesView.item_description,Test_SalesView.Barcode,Test_SalesView.item_code   " &
                                   ",Test_SalesView.unit_price  " &
-                                    " into  DaySalesHour   " &
+                                    " into  #DaySalesHour   " &
                                      " from  Test_SalesView    " &
                                      " where  convert(Date,trans_date ,102)>= @DateFrom   " &
          " And convert(Date,trans_date ,102)<= @DateTo  " &
@@ -345,8 +346,8 @@ Partial Public Class SalesReportMakerDataAcces
                 " and  Test_SalesView.quantity>0   " &
                 " group by  Test_SalesView.trans_date,Test_SalesView.Barcode,Test_SalesView.item_description,substring(Test_SalesView.trans_time,1,2),Test_SalesView.item_code" &
                 ",Test_SalesView.unit_price  " &
-         " Select * from DaySalesHour     where Barcode =@Barcode and item_code=@Itemcode      " &
-        " order by Date desc drop table DaySalesHour  "
+         " Select * from #DaySalesHour     where Barcode =@Barcode and item_code=@Itemcode      " &
+        " order by Date desc drop table #DaySalesHour  "
 
             Cmd.CommandText = SqlStr
             Cmd.CommandTimeout = 30000000
@@ -385,14 +386,14 @@ Partial Public Class SalesReportMakerDataAcces
             ' A time of just ":" (no hours or minutes) falls back to midnight for the start and
             ' 23:59:59 for the end, so the range covers whole days.
             If StarTime.ToString.Trim <> ":" Then
-                Cmd.Parameters.AddWithValue("@StartTime", Convert.ToDateTime(FromDate & " " & StarTime))
+                Cmd.Parameters.AddWithValue("@StartTime", Convert.ToDateTime(FromDate.Date & " " & StarTime))
             Else
-                Cmd.Parameters.AddWithValue("@StartTime", Convert.ToDateTime(FromDate & " 00:00"))
+                Cmd.Parameters.AddWithValue("@StartTime", Convert.ToDateTime(FromDate.Date & " 00:00"))
             End If
             If EndTime.ToString.Trim <> ":" Then
-                Cmd.Parameters.AddWithValue("@EndTime", Convert.ToDateTime(ToDate & " " & EndTime))
+                Cmd.Parameters.AddWithValue("@EndTime", Convert.ToDateTime(ToDate.Date & " " & EndTime))
             Else
-                Cmd.Parameters.AddWithValue("@EndTime", Convert.ToDateTime(ToDate & " 23:59:59"))
+                Cmd.Parameters.AddWithValue("@EndTime", Convert.ToDateTime(ToDate.Date & " 23:59:59"))
             End If
             Cmd.Parameters.AddWithValue("@BranchNo", BranchNo1)
             Cmd.Parameters.AddWithValue("@CasheerNo", CasherID)
@@ -433,8 +434,8 @@ Partial Public Class SalesReportMakerDataAcces
                                   vbCrLf & "ORDER BY Mas.Invoice_No desc"
             ' BETWEEN is inclusive, so with the 00:00 and 23:59:59 bounds both end days are
             ' covered.
-            cmd.Parameters.AddWithValue("@StartDate", Convert.ToDateTime(StartDate & " " & "00:00"))
-            cmd.Parameters.AddWithValue("@EndDate", Convert.ToDateTime(EndDate & " " & " 23:59:59"))
+            cmd.Parameters.AddWithValue("@StartDate", Convert.ToDateTime(StartDate).Date)
+            cmd.Parameters.AddWithValue("@EndDate", Convert.ToDateTime(EndDate).Date.Add(New TimeSpan(23, 59, 59)))
             cmd.Parameters.AddWithValue("@CompID", CompID)
             cmd.Parameters.AddWithValue("@BranchID", BranchID)
             cmd.CommandTimeout = 360
