@@ -61,7 +61,7 @@ Partial Public Class SalesReportMakerDataAcces
 			End If
 		End If
 
-		If EndDiscount_Per <> -1 And Not EndDiscount_Per >= 0 Then
+		If EndDiscount_Per <> -1 And Not EndDiscount_Per <= 0 Then
 			QueryStr &= " AND (SlaveInv.Discount_Per <= @EndDiscount_Per)"
 			command.Parameters.AddWithValue("@EndDiscount_Per", EndDiscount_Per)
 		End If
@@ -109,6 +109,7 @@ Partial Public Class SalesReportMakerDataAcces
 			adp.Fill(dt)
 			Return dt
 		Catch ex As Exception
+			Throw
 
 		Finally
 			command.Dispose()
@@ -135,7 +136,7 @@ Partial Public Class SalesReportMakerDataAcces
 		End If
 
 		Dim QueryStr As String = ""
-		QueryStr = "If OBJECT_ID('TBlWait', 'U') IS NOT NULL   " & vbCrLf & vbCrLf & "BEGIN " & vbCrLf & vbCrLf & "IF COL_LENGTH('dbo.TBlWait', 'CompID') IS NULL" & vbCrLf & "EXEC('ALTER TABLE dbo.TBlWait ADD CompID INT NOT NULL DEFAULT 1');" & vbCrLf & vbCrLf & "IF COL_LENGTH('dbo.TBlWait', 'BranchID') IS NULL" & vbCrLf & "EXEC('ALTER TABLE dbo.TBlWait ADD BranchID INT NOT NULL DEFAULT 1');" & vbCrLf & "End" & vbCrLf & vbCrLf & "BEGIN" & vbCrLf & "delete from  TBlWait where CompID=@CompID and BranchID = @BranchID " & vbCrLf & vbCrLf & vbCrLf & "End "
+		QueryStr = "If OBJECT_ID('TBlWait', 'U') IS NOT NULL   " & vbCrLf & vbCrLf & "BEGIN " & vbCrLf & vbCrLf & "IF COL_LENGTH('dbo.TBlWait', 'CompID') IS NULL" & vbCrLf & "EXEC('ALTER TABLE dbo.TBlWait ADD CompID INT NOT NULL DEFAULT 1');" & vbCrLf & vbCrLf & "IF COL_LENGTH('dbo.TBlWait', 'BranchID') IS NULL" & vbCrLf & "EXEC('ALTER TABLE dbo.TBlWait ADD BranchID INT NOT NULL DEFAULT 1');" & vbCrLf & "End" & vbCrLf & vbCrLf & "BEGIN" & vbCrLf & "SET XACT_ABORT ON; BEGIN TRAN; delete from  TBlWait WITH (TABLOCKX, HOLDLOCK) where CompID=@CompID and BranchID = @BranchID " & vbCrLf & vbCrLf & vbCrLf & "End "
 		QueryStr += " insert into TBlWait " &
 						"Select DISTINCT " & TopInvoice & " Hold_Table.Hold_Number As Invoice_No , CAST( Hold_Table.HoldTime As Date) As Sell_Date,CONVERT(nvarchar(15), Hold_Table.HoldTime, 8) As Sell_Time, " &
 						" Users.User_Full_Name, Customers.Cust_Name, ISNULL( " &
@@ -157,7 +158,7 @@ Partial Public Class SalesReportMakerDataAcces
 						" and  Hold_Table.Hold_Number >= @BlackStart  and Hold_Table.CompID =@CompID  and Hold_Table.BranchID =@BranchID"
 
 		If Not CustInfo = "" Then
-			QueryStr &= " AND( (Customers.Cust_Name Like N'%' + @CustInfo + N'%')  OR  (Customers.Cust_Phone  Like   N'%' + @CustInfo + N'%') OR (MasterInvoice.Invoice_no like @CustInfo ))"
+			QueryStr &= " AND( (Customers.Cust_Name Like N'%' + @CustInfo + N'%')  OR  (Customers.Cust_Phone  Like   N'%' + @CustInfo + N'%') OR (Hold_Table.Hold_Number like @CustInfo ))"
 			command.Parameters.AddWithValue("@CustInfo", CustInfo)
 			CustInfo = ""
 		End If
@@ -178,7 +179,7 @@ Partial Public Class SalesReportMakerDataAcces
 		command.Parameters.AddWithValue("@BranchID", BranchID)
 
 
-		If EndDiscount_Per <> -1 And Not EndDiscount_Per >= 0 Then
+		If EndDiscount_Per <> -1 And Not EndDiscount_Per <= 0 Then
 			QueryStr &= " AND (SlaveTable.Discount_Per <= @EndDiscount_Per)"
 			command.Parameters.AddWithValue("@EndDiscount_Per", EndDiscount_Per)
 		End If
@@ -222,7 +223,7 @@ Partial Public Class SalesReportMakerDataAcces
 		command.Parameters.AddWithValue("@BlackStart", BlackStart)
 
 		QueryStr &= "  group by Hold_Table.CompID ,Hold_Table.BranchID,Hold_Table.Hold_Number  , Hold_Table.HoldTime, Users.User_Full_Name,  Customers.Cust_Name, PointNo, Customers.Cust_ID, " & " Customers.Cust_Address, Customers.Cust_Phone,  " & " Hold_Table.HoldTime "
-		QueryStr &= " select * from TBlWait where CompID = @CompID and BranchID=@BranchID ORDER BY Sell_Date "
+		QueryStr &= " select * from TBlWait where CompID = @CompID and BranchID=@BranchID ORDER BY Sell_Date COMMIT TRAN "
 
 		command.CommandText = QueryStr
 		command.CommandTimeout = 360
