@@ -132,6 +132,7 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
             DataAdapterPOS.Fill(ResultTable)
             Return ResultTable
         Catch ex As Exception
+            Throw
         Finally
             CommandPOS.Dispose()
             ConnectionPOS.Dispose()
@@ -147,13 +148,13 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
         Dim DataAdapterPOS As SqlClient.SqlDataAdapter = New SqlClient.SqlDataAdapter
         CommandPOS.Connection = ConnectionPOS
 
-        Dim PSelectStatment As String = " SELECT     ISNULL(SUM(SlaveInv.Qty), 0) AS Quantity , Products.P_Barcode, Products.P_ADesc, Products.P_Current_Qnty  " &
+        Dim PSelectStatment As String = " SELECT     ISNULL(SUM(CASE WHEN MasterInvoice.Invoice_No IS NOT NULL THEN SlaveInv.Qty ELSE 0 END), 0) AS Quantity , Products.P_Barcode, Products.P_ADesc, Products.P_Current_Qnty  " &
             " FROM         Products LEFT OUTER JOIN  " &
             " SlaveInv ON SlaveInv.Item_Barcode = Products.P_Barcode LEFT OUTER JOIN    " &
             " MasterInvoice ON SlaveInv.Inv_No = MasterInvoice.Invoice_No AND MasterInvoice.Sell_Time >= @Start_Sell_Time AND     " &
             " MasterInvoice.Sell_Time <= @End_Sell_Time " &
             " GROUP BY Products.P_Barcode, Products.P_ADesc, Products.P_Current_Qnty  " &
-            " HAVING      (ISNULL(SUM(SlaveInv.Qty), 0) <= @Qty) " &
+            " HAVING      (ISNULL(SUM(CASE WHEN MasterInvoice.Invoice_No IS NOT NULL THEN SlaveInv.Qty ELSE 0 END), 0) <= @Qty) " &
             " ORDER BY Quantity "
 
         CommandPOS.Parameters.AddWithValue("@Start_Sell_Time", Convert.ToDateTime(StartDate & " " & "00:00"))
@@ -217,7 +218,7 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
         Else
             CommandPOS.Parameters.AddWithValue("@End_Sell_Time", Convert.ToDateTime(EndDate & " " & "23:59:59"))
         End If
-        If payment_type_No <> -1 AndAlso Not payment_type_No.Equals(DBNull.Value) Then
+        If Not IsDBNull(payment_type_No) AndAlso payment_type_No <> -1 Then
             If payment_type_No <> PaymentsTypes.Tax_Free Then
                 PWheraClous &= " AND (MasterInvoice.payment_type_No = @payment_type_No) "
                 CommandPOS.Parameters.AddWithValue("@payment_type_No", payment_type_No)
@@ -226,7 +227,7 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
             End If
         End If
 
-        If EndDiscount_Per <> -1 And (Not EndDiscount_Per >= 0) Then
+        If EndDiscount_Per <> -1 And (Not EndDiscount_Per <= 0) Then
             PWheraClous &= " AND (SlaveInv.Discount_Per <= @EndDiscount_Per)"
             CommandPOS.Parameters.AddWithValue("@EndDiscount_Per", EndDiscount_Per)
         End If
@@ -279,6 +280,7 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
             DataAdapterPOS.Fill(ResultTable)
             Return ResultTable
         Catch ex As Exception
+            Throw
         Finally
             CommandPOS.Dispose()
             ConnectionPOS.Dispose()
