@@ -63,7 +63,7 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
             Return dt
 
         Catch ex As Exception
-
+            Throw
         Finally
             cmd.Dispose()
             Conn.Dispose()
@@ -119,6 +119,7 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
                 Return cmd.ExecuteScalar
             End If
         Catch
+            Throw
         Finally
             Conn.Close()
 
@@ -173,7 +174,7 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
                 End If
             End If
         End If
-        If EndDiscount_Per <> -1 And Not EndDiscount_Per >= 0 Then
+        If EndDiscount_Per <> -1 And Not EndDiscount_Per <= 0 Then
             sql &= " AND (SlaveInv.Discount_Per <= @EndDiscount_Per)"
             cmd.Parameters.AddWithValue("@EndDiscount_Per", EndDiscount_Per)
 
@@ -227,7 +228,7 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
             Return dt
 
         Catch ex As Exception
-
+            Throw
         Finally
             cmd.Dispose()
             Conn.Dispose()
@@ -289,7 +290,7 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
             Return dt
 
         Catch ex As Exception
-
+            Throw
         Finally
             cmd.Dispose()
             Conn.Dispose()
@@ -400,6 +401,7 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
             End If
 
         Catch ex As Exception
+            Throw
         Finally
             Conn.Close()
 
