@@ -64,6 +64,8 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
             Else
                 Return False
             End If
+        Catch ex As SqlException
+            Throw
         Catch ex As Exception
         Finally
             cmd.Dispose()
@@ -113,8 +115,7 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
             cmd.Parameters.Add("ToDate", SqlDbType.DateTime)
             cmd.Parameters("ToDate").Value = ToDate
             ' A timeout of 0 lets the stored procedure run with no time limit. On any failure the
-            ' exception is swallowed and the function returns Nothing, so callers must check for
-            ' it.
+            ' exception is passed on to the caller.
             cmd.CommandTimeout = 0
             da.SelectCommand = cmd
             Dim dt As New DataTable
@@ -125,6 +126,7 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
             da.Dispose()
             Return dt
         Catch ex As Exception
+            Throw
         End Try
     End Function
     Public Shared Function SP_SupplierStatmentOfAccount(ByVal FromDate As Date, ByVal ToDate As Date _
@@ -142,7 +144,7 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
             cmd.Parameters("FromDate").Value = FromDate
             cmd.Parameters.Add("ToDate", SqlDbType.DateTime)
             cmd.Parameters("ToDate").Value = ToDate
-            ' Same as the customer statement: no time limit, and Nothing is returned on failure.
+            ' Same as the customer statement: no time limit, and any failure is passed on to the caller.
             cmd.CommandTimeout = 0
             da.SelectCommand = cmd
             Dim dt As New DataTable
@@ -153,6 +155,7 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
             da.Dispose()
             Return dt
         Catch ex As Exception
+            Throw
         End Try
     End Function
     Public Shared Function ZReadingAll(ByVal FromDate As Date, ByVal Todate As Date) As DataTable
@@ -165,11 +168,9 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
                              " Users ON ReceiptsCash.ReceiptUserId = Users.Users_ID CROSS JOIN" & _
                              " Company_Informations" & _
                              " WHERE  ReceiptDate BETWEEN @FromDate AND  @ToDate"
-        ' The date is written day-first and parsed back with CDate. This round trip gives the
-        ' intended day only when the current culture reads dd/MM/yyyy. The range runs from 00:00
-        ' on FromDate to 23:59 on Todate, both ends included.
-        cmd.Parameters.AddWithValue("@FromDate", CDate(FromDate.ToString("dd/MM/yyyy") & " 00:00"))
-        cmd.Parameters.AddWithValue("@Todate", CDate(Todate.ToString("dd/MM/yyyy") & " 23:59"))
+        ' The range runs from 00:00 on FromDate to 23:59 on Todate, both ends included.
+        cmd.Parameters.AddWithValue("@FromDate", FromDate.Date)
+        cmd.Parameters.AddWithValue("@Todate", Todate.Date.AddHours(23).AddMinutes(59))
         da.SelectCommand = cmd
         Dim dt As New DataTable
         da.Fill(dt)
@@ -298,13 +299,14 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
             ' A column name cannot be passed as a SQL parameter, so SortType is joined into the
             ' text, and only after IsSortColumn accepts it. Because the query is SELECT DISTINCT,
             ' SQL Server requires the sort item to be a selected column or its position. For
-            ' example, "3" sorts by Sell_Time. Any other item fails in Fill, and the function then
-            ' returns Nothing.
+            ' example, "3" sorts by Sell_Time. Any other item fails in Fill, and the error is
+            ' passed on to the caller.
             cmd.CommandText = sCondition & " ORDER BY  " + SortType & " DESC"
             da.SelectCommand = cmd
             da.Fill(dt)
             Return dt
         Catch ex As Exception
+            Throw
         Finally
             cmd.Dispose()
             con.Dispose()
@@ -352,6 +354,7 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
             da.Fill(dt)
             Return dt
         Catch ex As Exception
+            Throw
         Finally
             cmd.Dispose()
             con.Dispose()
