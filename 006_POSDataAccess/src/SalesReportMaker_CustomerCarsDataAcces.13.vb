@@ -63,6 +63,7 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
             adp.Fill(dt)
             Return dt
         Catch ex As Exception
+            Throw
 
         Finally
             com.Dispose()
@@ -88,6 +89,7 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
             adp.Fill(dt)
             Return dt
         Catch ex As Exception
+            Throw
 
         Finally
             com.Dispose()
