@@ -77,7 +77,7 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
         '==================================== Quantity EndDiscount_Per Condition =============================
         'Region "Discount_Per_Condition"
 
-        If EndDiscount_Per <> -1 And Not EndDiscount_Per >= 0 Then
+        If EndDiscount_Per <> -1 And Not EndDiscount_Per <= 0 Then
 
             strSQLStatment = strSQLStatment & " AND (SlaveInv.Discount_Per <= @EndDiscount_Per)"
             myCommand.Parameters.AddWithValue("@EndDiscount_Per", EndDiscount_Per)
@@ -183,6 +183,7 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
             Return dt
 
         Catch ex As Exception
+            System.Diagnostics.Trace.TraceError(ex.ToString())
 
 
         Finally
@@ -284,6 +285,7 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
             Return dt
 
         Catch ex As Exception
+            System.Diagnostics.Trace.TraceError(ex.ToString())
 
 
         Finally
@@ -393,6 +395,7 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
             Return dt
 
         Catch ex As Exception
+            System.Diagnostics.Trace.TraceError(ex.ToString())
 
 
         Finally
@@ -428,6 +431,7 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
             Return dt
 
         Catch ex As Exception
+            System.Diagnostics.Trace.TraceError(ex.ToString())
 
 
         Finally
