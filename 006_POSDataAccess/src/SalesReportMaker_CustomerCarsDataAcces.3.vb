@@ -93,7 +93,7 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
                 Command_Object.Parameters.AddWithValue("@Sub_Cat_ID", Sub_Cat_ID)
             End If
 
-            If sConditionItemBarcode <> -1 Then
+            If CStr(sConditionItemBarcode) <> "-1" Then
                 sQueryText = sQueryText & " AND (SlaveInv.Item_Barcode = @Item_Barcode)"
                 Command_Object.Parameters.AddWithValue("@Item_Barcode", sConditionItemBarcode)
             End If
@@ -133,15 +133,15 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
         ' None of the selected columns come from SlaveInv, so DISTINCT folds the per-item rows
         ' back into one row per invoice.
         Dim sQueryText As String = "    Select DISTINCT  MasterInvoice.Cust_CarNumber, MasterInvoice.Invoice_No, MasterInvoice.Sell_Date,CONVERT(nvarchar(15), MasterInvoice.Sell_Time, 8) AS Sell_Time, Users.User_Full_Name, Customers.Cust_Name, MasterInvoice.Paid_Value,MasterInvoice.point_No,CardType,payment_type_No FROM         MasterInvoice INNER JOIN  Users ON MasterInvoice.Cashier_No = Users.Users_ID INNER JOIN  Customers ON MasterInvoice.Customer_No = Customers.Cust_ID FULL OUTER JOIN  SlaveInv ON MasterInvoice.Invoice_No = SlaveInv.Inv_No" _
-                                        & " WHERE (MasterInvoice.Invoice_No >= @Invoice_No) AND (MasterInvoice.Invoice_No <= @Invoice_No2)"
+                                        & " WHERE 1 = 1"
 
         If Invoice_No <> "" Then
-            sQueryText = sQueryText & " WHERE (MasterInvoice.Invoice_No >= @Invoice_No) "
+            sQueryText = sQueryText & " AND (MasterInvoice.Invoice_No >= @Invoice_No) "
         End If
         If Invoice_No2 <> "" And Invoice_No = "" Then
             sQueryText = sQueryText & " AND (MasterInvoice.Invoice_No <= @Invoice_No2) "
         ElseIf Invoice_No2 <> "" Then
-            sQueryText = sQueryText & " WHERE (MasterInvoice.Invoice_No <= @Invoice_No2) "
+            sQueryText = sQueryText & " AND (MasterInvoice.Invoice_No <= @Invoice_No2) "
         End If
 
         Command_Object.Connection = Con_String
