@@ -59,6 +59,7 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
 
             Return MasterInvDT
         Catch ex As Exception
+            Throw
 
         Finally
             Cmd.Dispose()
@@ -243,6 +244,7 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
             DA.Fill(GetInvoiceDT)
             Return GetInvoiceDT
         Catch ex As Exception
+            Throw
 
         Finally
             Cmd.Dispose()
@@ -300,6 +302,7 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
             End If
             Return countInv
         Catch
+            Throw
 
         Finally
             Con.Close()
@@ -314,21 +317,24 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
     ''' Returns 0.0 when the till has no such row.
     ''' </summary>
     Public Shared Function GetTheCostOfDelivery(pointNo As Object) As Double
-        Dim CMD As New SqlCommand, reader As SqlDataReader, returnValue As Double = 0.0, con As New SqlConnection(ConStr)
+        Dim CMD As New SqlCommand, reader As SqlDataReader = Nothing, returnValue As Double = 0.0, con As New SqlConnection(ConStr)
         CMD.CommandText = "SELECT    Status FROM SettingsProgram  WHERE  PointNumber = @PointNumber AND ID = 37 ORDER BY ID "
         CMD.Parameters.AddWithValue("@PointNumber", pointNo)
         CMD.Connection = con
         con.Open()
-        reader = CMD.ExecuteReader
-        If reader.HasRows Then
-            While reader.Read
-                ' If several rows match, the value from the last row read is kept. Assigning the
-                ' string to a Double converts it implicitly, and a non-numeric Status throws.
-                returnValue = reader("Status").ToString()
-            End While
-        End If
-        reader.Close()
-        con.Close()
+        Try
+            reader = CMD.ExecuteReader
+            If reader.HasRows Then
+                While reader.Read
+                    ' If several rows match, the value from the last row read is kept. Assigning the
+                    ' string to a Double converts it implicitly, and a non-numeric Status throws.
+                    returnValue = reader("Status").ToString()
+                End While
+            End If
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            con.Close()
+        End Try
         Return returnValue
     End Function
 
