@@ -14,13 +14,13 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
         Dim Main_DA As New SqlDataAdapter
         MainCommand.Connection = MainConnection
         ' Joining each master to its lines repeats the master once per line, and DISTINCT over the
-        ' selected columns folds those back to one row per distinct combination. Only Master_No
-        ' links master to lines here, so the line filters match any line with that Master_No
-        ' whatever its MasterWS_Type.
+        ' selected columns folds those back to one row per distinct combination. Master_No and
+        ' MasterWS_Type together link master to lines here, so the line filters match only lines
+        ' of the same master and type.
         SqlString = "  SELECT DISTINCT  MasterWastedAndSample.Master_No,MasterWastedAndSample.MasterWS_Type, MasterWastedAndSample.Sell_Date, " _
                     & "CONVERT(nvarchar(15), MasterWastedAndSample.Sell_Time, 8) AS Sell_Time,  MasterWS_Type.Desc_English AS Type, " _
                     & "Points_Informations.Point_AName AS [Point Name], Users.User_Login_Name AS Cashier  FROM         MasterWastedAndSample " _
-                    & "INNER JOIN  SlaveWastedAndSample ON MasterWastedAndSample.Master_No = SlaveWastedAndSample.Master_No INNER JOIN  " _
+                    & "INNER JOIN  SlaveWastedAndSample ON MasterWastedAndSample.Master_No = SlaveWastedAndSample.Master_No AND MasterWastedAndSample.MasterWS_Type = SlaveWastedAndSample.MasterWS_Type INNER JOIN  " _
                     & "MasterWS_Type ON MasterWS_Type.MasterWS_ID = MasterWastedAndSample.MasterWS_Type INNER JOIN  Users ON " _
                     & "MasterWastedAndSample.Cashier_No = Users.Users_ID INNER JOIN  Points_Informations ON " _
                     & "Points_Informations.Point_ID = MasterWastedAndSample.point_No  WHERE     (MasterWastedAndSample.Sell_Time >= @Start_Sell_Time) AND " _
@@ -142,6 +142,7 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
             Main_DA.Fill(MainSalesOut_DT)
             Return MainSalesOut_DT
         Catch ex As Exception
+            Throw
 
         Finally
             MainCommand.Dispose()
@@ -230,6 +231,7 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
             Main_DA.Fill(MainSalesOut_DT)
             Return MainSalesOut_DT
         Catch ex As Exception
+            Throw
 
         Finally
             MainCommand.Dispose()
@@ -286,7 +288,7 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
 
         ' -1 or DBNull means any payment type. The tax-free type is matched by invoices that carry
         ' a tax-free card number, not by payment_type_No.
-        If payment_type_No <> -1 AndAlso Not (payment_type_No.Equals(DBNull.Value)) Then
+        If Not (payment_type_No.Equals(DBNull.Value)) AndAlso payment_type_No <> -1 Then
 
 
             If payment_type_No <> PaymentsTypes.Tax_Free Then
@@ -297,7 +299,7 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
 
             End If
         End If
-        If EndDiscount_Per <> -1 And Not (EndDiscount_Per >= 0) Then
+        If EndDiscount_Per <> -1 And Not (EndDiscount_Per <= 0) Then
             SqlString += " AND (SlaveInv.Discount_Per <= @EndDiscount_Per) "
             MainCommand.Parameters.AddWithValue("@EndDiscount_Per", EndDiscount_Per)
         End If
@@ -346,6 +348,7 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
             Total_DA.Fill(TotalItemsOut_DT)
             Return TotalItemsOut_DT
         Catch ex As Exception
+            Throw
 
         Finally
             MainCommand.Dispose()
