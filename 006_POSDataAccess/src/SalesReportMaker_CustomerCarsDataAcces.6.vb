@@ -91,7 +91,7 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
                 TotalReturnCost = 0
             End If
         Catch ex As Exception
-
+            Throw
         Finally
             ' Finally runs whether or not Open or the read succeeded. Closing a connection that
             ' never opened is allowed.
