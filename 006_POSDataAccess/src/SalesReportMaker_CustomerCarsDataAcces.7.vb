@@ -65,7 +65,7 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
                             "CASE tax_per WHEN 0 THEN ((((((SlaveInv.Qty - ISNULL(SlaveInv.OfferQty, 0) * CONVERT(INT, SlaveInv.Qty / CASE ISNULL(SlaveInv.OfferQty, 0) WHEN 0 THEN 1 ELSE SlaveInv.OfferQty END)) * SlaveInv.Sell_Price + ((CASE ISNULL(SlaveInv.OfferQty, 0) WHEN 0 THEN 0 ELSE CONVERT(INT, (SlaveInv.Qty / CASE ISNULL(SlaveInv.OfferQty, 0) WHEN 0 THEN 1 ELSE SlaveInv.OfferQty END)) END) * ISNULL(SlaveInv.OfferPrice, 0)) / (SlaveInv.Tax_Per + 1)) * (1 + SlaveInv.Service_Per)) * (1 - SlaveInv.Discount_Per)))) ELSE 0 END AS ' Tax 0', " +
                             "Company_Informations.Comp_AName, Company_Informations.Comp_ShortName, Company_Informations.Comp_Address, Company_Informations.Comp_Phone, Company_Informations.Tax_Number, " +
                             "Company_Informations.Tax_Date, Company_Informations.Start_WorkDate FROM SlaveInv INNER JOIN MasterInvoice ON SlaveInv.Inv_No = MasterInvoice.Invoice_No " +
-                            "AND MasterInvoice.point_No = SlaveInv.POSNo INNER JOIN " +
+                            "AND MasterInvoice.point_No = SlaveInv.POSNo AND MasterInvoice.Branch_No = SlaveInv.BranchNo INNER JOIN " +
                         "Users ON MasterInvoice.Cashier_No = Users.Users_ID INNER JOIN " +
                             "Company_Informations ON Company_Informations.Comp_ID = MasterInvoice.Company_No" +
                         " WHERE (MasterInvoice.Sell_Date >= @StartDate) AND (MasterInvoice.Sell_Date <= @EndDate) "
@@ -100,9 +100,9 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
     Public Shared Function printZDiscountreport(StartDate, EndDate, StartTime, EndTime, Capten_No, Pno)
         Dim connection = New SqlClient.SqlConnection(SharedModule.ConStr(False)), cmd = New SqlCommand(), adapter = New SqlDataAdapter()
         cmd.Connection = connection
-        ' Discount and Service are per-unit amounts on Sell_Price * (1 + Tax_Per). They are not
+        ' Discount and Service are per-unit amounts on Sell_Price, which already includes tax. They are not
         ' multiplied by Qty.
-        Dim sql As String = " SELECT SlaveInv.Inv_No,(SlaveInv.Discount_Per * ((SlaveInv.Sell_Price)*(1 + SlaveInv.Tax_Per)) ) As Discount,SlaveInv.Service_Per * ((SlaveInv.Sell_Price)*(1 + SlaveInv.Tax_Per))  As Service," +
+        Dim sql As String = " SELECT SlaveInv.Inv_No,(SlaveInv.Discount_Per * (SlaveInv.Sell_Price) ) As Discount,SlaveInv.Service_Per * (SlaveInv.Sell_Price)  As Service," +
                         "SlaveInv.Sell_Price, Users.User_Full_Name, MasterInvoice.Sell_Date,MasterInvoice.point_No,MasterInvoice.Cashier_No, (((((SlaveInv.Qty - ISNULL(SlaveInv.OfferQty, 0) * CONVERT(INT, SlaveInv.Qty / CASE ISNULL(SlaveInv.OfferQty, 0) WHEN 0 THEN 1 ELSE SlaveInv.OfferQty END)) * SlaveInv.Sell_Price + ((CASE ISNULL(SlaveInv.OfferQty, 0) WHEN 0 THEN 0 ELSE CONVERT(INT, (SlaveInv.Qty / CASE ISNULL(SlaveInv.OfferQty, 0) WHEN 0 THEN 1 ELSE SlaveInv.OfferQty END)) END) * ISNULL(SlaveInv.OfferPrice, 0)) / (SlaveInv.Tax_Per + 1)) * (1 + SlaveInv.Service_Per)) * (1 - SlaveInv.Discount_Per))) AS TotalSellPrice, " +
                         "CASE tax_per WHEN 0.04 THEN ((((((SlaveInv.Qty - ISNULL(SlaveInv.OfferQty, 0) * CONVERT(INT, SlaveInv.Qty / CASE ISNULL(SlaveInv.OfferQty, 0) WHEN 0 THEN 1 ELSE SlaveInv.OfferQty END)) * SlaveInv.Sell_Price + ((CASE ISNULL(SlaveInv.OfferQty, 0) WHEN 0 THEN 0 ELSE CONVERT(INT, (SlaveInv.Qty / CASE ISNULL(SlaveInv.OfferQty, 0) WHEN 0 THEN 1 ELSE SlaveInv.OfferQty END)) END) * ISNULL(SlaveInv.OfferPrice, 0)) / (SlaveInv.Tax_Per + 1)) * (1 + SlaveInv.Service_Per)) * (1 - SlaveInv.Discount_Per))) * 0.04) ELSE 0 END AS 'Tax 4', " +
                         "CASE tax_per WHEN 0.16 THEN ((((((SlaveInv.Qty - ISNULL(SlaveInv.OfferQty, 0) * CONVERT(INT, SlaveInv.Qty / CASE ISNULL(SlaveInv.OfferQty, 0) WHEN 0 THEN 1 ELSE SlaveInv.OfferQty END)) * SlaveInv.Sell_Price + ((CASE ISNULL(SlaveInv.OfferQty, 0) WHEN 0 THEN 0 ELSE CONVERT(INT, (SlaveInv.Qty / CASE ISNULL(SlaveInv.OfferQty, 0) WHEN 0 THEN 1 ELSE SlaveInv.OfferQty END)) END) * ISNULL(SlaveInv.OfferPrice, 0)) / (SlaveInv.Tax_Per + 1)) * (1 + SlaveInv.Service_Per)) * (1 - SlaveInv.Discount_Per))) * 0.16) ELSE 0 END AS ' Tax 16', " +
@@ -110,7 +110,7 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
                         "CASE tax_per WHEN 0 THEN ((((((SlaveInv.Qty - ISNULL(SlaveInv.OfferQty, 0) * CONVERT(INT, SlaveInv.Qty / CASE ISNULL(SlaveInv.OfferQty, 0) WHEN 0 THEN 1 ELSE SlaveInv.OfferQty END)) * SlaveInv.Sell_Price + ((CASE ISNULL(SlaveInv.OfferQty, 0) WHEN 0 THEN 0 ELSE CONVERT(INT, (SlaveInv.Qty / CASE ISNULL(SlaveInv.OfferQty, 0) WHEN 0 THEN 1 ELSE SlaveInv.OfferQty END)) END) * ISNULL(SlaveInv.OfferPrice, 0)) / (SlaveInv.Tax_Per + 1)) * (1 + SlaveInv.Service_Per)) * (1 - SlaveInv.Discount_Per)))) ELSE 0 END AS ' Tax 0', " +
                         "Company_Informations.Comp_AName, Company_Informations.Comp_ShortName, Company_Informations.Comp_Address, Company_Informations.Comp_Phone, Company_Informations.Tax_Number, " +
                         "Company_Informations.Tax_Date, Company_Informations.Start_WorkDate FROM SlaveInv INNER JOIN MasterInvoice ON SlaveInv.Inv_No = MasterInvoice.Invoice_No " +
-                        "AND MasterInvoice.point_No = SlaveInv.POSNo INNER JOIN " +
+                        "AND MasterInvoice.point_No = SlaveInv.POSNo AND MasterInvoice.Branch_No = SlaveInv.BranchNo INNER JOIN " +
                         "Users ON MasterInvoice.Cashier_No = Users.Users_ID INNER JOIN " +
                         "Company_Informations ON Company_Informations.Comp_ID = MasterInvoice.Company_No" +
                         " WHERE (MasterInvoice.Sell_Time >= @StartDate) AND (MasterInvoice.Sell_Time <= @EndDate)  AND (MasterInvoice.point_No=@point_No) "
@@ -139,13 +139,15 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
         cmd.CommandText = sql
         cmd.CommandTimeout = 360
         Dim dt = New DataTable
-        ' Any failure in Fill is swallowed, so the caller receives an empty table with no columns
-        ' instead of an exception.
+        ' Any failure in Fill is passed on to the caller as an exception.
         Try
             adapter.SelectCommand = cmd
             adapter.Fill(dt)
         Catch ex As Exception
-
+            cmd.Dispose()
+            connection.Dispose()
+            adapter.Dispose()
+            Throw
         End Try
 
         cmd.Dispose()
