@@ -31,7 +31,7 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
         End If
         ' The SELECT has no aggregates, so every selected column must be listed here or SQL Server
         ' rejects the query.
-        search += " Group by Discount_Per,Service_Per,SlaveInv.Inv_No,SlaveInv.Sell_Price, Users.User_Full_Name, MasterInvoice.Sell_Date,MasterInvoice.point_No,MasterInvoice.Cashier_No,SlaveInv.OfferQty,SlaveInv.Qty,SlaveInv.OfferPrice,SlaveInv.Sell_Price,SlaveInv.Tax_Per,Company_Informations.Comp_AName, Company_Informations.Comp_ShortName, Company_Informations.Comp_Address, Company_Informations.Comp_Phone, Company_Informations.Tax_Number, Company_Informations.Tax_Date, Company_Informations.Start_WorkDate"
+        search += " Group by Discount_Per,Service_Per,SlaveInv.Inv_No,SlaveInv.Sub_Cat_ID,SlaveInv.Ptoducts_Desc,SlaveInv.Sell_Price, Users.User_Full_Name, MasterInvoice.Sell_Date,MasterInvoice.point_No,MasterInvoice.Cashier_No,SlaveInv.OfferQty,SlaveInv.Qty,SlaveInv.OfferPrice,SlaveInv.Sell_Price,SlaveInv.Tax_Per,Company_Informations.Comp_AName, Company_Informations.Comp_ShortName, Company_Informations.Comp_Address, Company_Informations.Comp_Phone, Company_Informations.Tax_Number, Company_Informations.Tax_Date, Company_Informations.Start_WorkDate"
         Cmd.Parameters.AddWithValue("@point_No", Pno)
 
         ' A time of just ":" counts as no time given, and the start falls back to midnight. The
@@ -57,13 +57,13 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
         ' period.
         Cmd.CommandTimeout = 360
         Dim Dt As New DataTable
-        ' Only Fill is guarded, so a failed query returns an empty table that the caller cannot
-        ' tell apart from a period with no sales.
+        ' Only Fill is guarded, and a failed query is passed on to the caller rather than
+        ' returned as an empty table.
         Try
             im2sdd.SelectCommand = Cmd
             im2sdd.Fill(Dt)
         Catch ex As Exception
-
+            Throw
         End Try
         ' Fill opens and closes the connection itself, so disposing it here needs no prior Close.
         Cmd.Dispose()
