@@ -44,14 +44,14 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
               & "  SlaveInv.Ptoducts_Desc LIKE '*C%') THEN ((SlaveInv.Qty * SlaveInv.Sell_Price) * (1 - SlaveInv.Discount_Per)) ELSE 0 END AS 'Others_WithDiscount',   " _
               & " CASE WHEN (SlaveInv.Ptoducts_Desc LIKE 'DA_%' OR  " _
               & " SlaveInv.Ptoducts_Desc LIKE '*D_%') AND (SlaveInv.Ptoducts_Desc NOT LIKE '*C%') THEN ((SlaveInv.Qty * SlaveInv.Sell_Price) * (SlaveInv.Discount_Per)) " _
-              & "  ELSE 0 END + " _
+              & "  ELSE 0 END + CASE WHEN ROW_NUMBER() OVER (PARTITION BY MasterInvoice.Sell_Date, SlaveInv.Item_Barcode ORDER BY MasterInvoice.Invoice_No) = 1 THEN " _
  & " ISNULL((SELECT     SUM((((SlaveReturnsProduct.Qty * SlaveReturnsProduct.Sell_Price) * (1 + SlaveReturnsProduct.Service_Per))) " _
    & "                   * (1 - SlaveReturnsProduct.Discount_Per)) AS TotalReturnsValue" _
  & "                    FROM          SlaveReturnsProduct INNER JOIN" _
  & "                   MasterReturnsProduct ON SlaveReturnsProduct.Slave_No = MasterReturnsProduct.Master_No" _
  & "                   WHERE      (MasterReturnsProduct.Return_Date >= @StartDate) AND (MasterReturnsProduct.Return_Date <= @EndDate)" _
  & " AND (MasterReturnsProduct.Return_Date = MasterInvoice.Sell_Date ) AND (SlaveReturnsProduct.Item_Barcode  = SlaveInv.Item_Barcode )" _
- & "                   GROUP BY MasterReturnsProduct.Return_Date),0)  AS 'DISCOUNT', SlaveInv.Ptoducts_Desc, SlaveInv.Qty, SlaveInv.Tax_Per, SlaveInv.Discount_Per, SlaveInv.Sell_Price, SlaveInv.Service_Per,  " _
+ & "                   GROUP BY MasterReturnsProduct.Return_Date),0) ELSE 0 END AS 'DISCOUNT', SlaveInv.Ptoducts_Desc, SlaveInv.Qty, SlaveInv.Tax_Per, SlaveInv.Discount_Per, SlaveInv.Sell_Price, SlaveInv.Service_Per,  " _
    & "  CASE tax_per WHEN 0.04 THEN ((sell_price * SlaveInv.Qty * (1 - SlaveInv.Discount_Per)) * 0.04) ELSE 0 END AS 'Tax 4',  " _
    & "  CASE tax_per WHEN 0.16 THEN ((sell_price * (1 - SlaveInv.Discount_Per)) * SlaveInv.Qty * 0.16) ELSE 0 END AS ' Tax 16', SlaveInv.Inv_No " _
    & " FROM         SlaveInv INNER JOIN  " _
@@ -100,7 +100,7 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
         ' Tax 0.16, Service 0.1, Discount 0 gives 2 bundles and 1 unit, 30 + 10 = 40, and 40 /
         ' 1.16 * 1.1 * 1.16 = 44.
         SSql = "SELECT     SlaveInv.Qty, SlaveInv.Ptoducts_Desc, SubCategories.Sub_Cat_ADesc, " _
-                 & "  SlaveInv.Item_Cost,(((((SlaveInv.Qty - ISNULL(SlaveInv.OfferQty, 0) * CONVERT(INT, SlaveInv.Qty / CASE ISNULL(SlaveInv.OfferQty, 0) WHEN 0 THEN 1 ELSE SlaveInv.OfferQty END)) * SlaveInv.Sell_Price + ((CASE ISNULL(SlaveInv.OfferQty, 0) WHEN 0 THEN 0 ELSE CONVERT(INT, (SlaveInv.Qty / CASE ISNULL(SlaveInv.OfferQty, 0) WHEN 0 THEN 1 ELSE SlaveInv.OfferQty END)) END) * ISNULL(SlaveInv.OfferPrice, 0)) / (SlaveInv.Tax_Per + 1)) * (1 + SlaveInv.Service_Per)) * (1 - SlaveInv.Discount_Per)) * (1 + SlaveInv.Tax_Per)) AS TotalPrice," _
+                 & "  SlaveInv.Item_Cost,((((((SlaveInv.Qty - ISNULL(SlaveInv.OfferQty, 0) * CONVERT(INT, SlaveInv.Qty / CASE ISNULL(SlaveInv.OfferQty, 0) WHEN 0 THEN 1 ELSE SlaveInv.OfferQty END)) * SlaveInv.Sell_Price + ((CASE ISNULL(SlaveInv.OfferQty, 0) WHEN 0 THEN 0 ELSE CONVERT(INT, (SlaveInv.Qty / CASE ISNULL(SlaveInv.OfferQty, 0) WHEN 0 THEN 1 ELSE SlaveInv.OfferQty END)) END) * ISNULL(SlaveInv.OfferPrice, 0))) / (SlaveInv.Tax_Per + 1)) * (1 + SlaveInv.Service_Per)) * (1 - SlaveInv.Discount_Per)) * (1 + SlaveInv.Tax_Per)) AS TotalPrice," _
                  & "SlaveInv.Sell_Price, SlaveInv.Sell_Price * (1 - SlaveInv.Discount_Per) AS Sell_PriceAfterDiscount " _
                  & " FROM         SlaveInv INNER JOIN" _
                  & " SubCategories ON SlaveInv.Sub_Cat_ID = SubCategories.Sub_Cat_ID INNER JOIN " _
