@@ -46,6 +46,9 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
         Dim dtMasterWS_Type As DataTable = New DataTable
 
         DataAdapater.Fill(dtMasterWS_Type)
+        Cmd_Data.Dispose()
+        objConnection.Dispose()
+        DataAdapater.Dispose()
         Return dtMasterWS_Type
 
     End Function 'Function : dtGetAllMasterWSInformation
@@ -114,6 +117,9 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
         Dim dtMasterOrderType As DataTable = New DataTable
 
         DataAdapater.Fill(dtMasterOrderType)
+        Cmd_Data.Dispose()
+        objConnection.Dispose()
+        DataAdapater.Dispose()
             Return dtMasterOrderType
 
     End Function 'Function : dtGetOrderType
@@ -384,7 +390,7 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
 
 
         End If
-        If (EndDiscount_Per <> -1 And Not EndDiscount_Per >= 0) Then '-1 means ALL
+        If (EndDiscount_Per <> -1 And Not EndDiscount_Per <= 0) Then '-1 means ALL
             StrSQL = StrSQL & " AND (SlaveInv.Discount_Per <= @EndDiscount_Per)"
             Cmd_Data.Parameters.AddWithValue("@EndDiscount_Per", EndDiscount_Per)
         End If
@@ -465,10 +471,10 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
                 DataAdapater.SelectCommand = Cmd_Data
                 DataAdapater.Fill(AllMasterInvoicesTable)
 
-                ' If the query throws, the empty Catch lets the function end without a Return, so
-                ' the caller gets Nothing.
+                ' If the query throws, the exception is passed on to the caller.
                 Return AllMasterInvoicesTable
             Catch ex As Exception
+                Throw
             Finally
                 Cmd_Data.Dispose()
                 objConnection.Dispose()
