@@ -146,7 +146,7 @@ Public Class ScreenTransactionsDataAccess
     Public Shared Function Get_OrderNoCompleted(destinations As String) As Integer
         Dim conn As New SqlConnection(ConStr)
         Dim command As New SqlCommand
-        Dim OrderNo As Int16 = 0
+        Dim OrderNo As Integer = 0
         Dim Sql As String = ""
         Try
             command.Connection = conn
@@ -159,7 +159,7 @@ Public Class ScreenTransactionsDataAccess
             command.Parameters.AddWithValue("@TableNo", TableNoCompleted)
             conn.Open()
             ' If no completed row matches, ExecuteScalar returns Nothing, which converts to 0 and
-            ' resets TableNoCompleted. A value outside the Int16 range throws, returns 0 and
+            ' resets TableNoCompleted. A value outside the Integer range throws, returns 0 and
             ' leaves TableNoCompleted unchanged.
             OrderNo = command.ExecuteScalar()
             TableNoCompleted = OrderNo
