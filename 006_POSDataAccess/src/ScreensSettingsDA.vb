@@ -46,7 +46,7 @@ Public Class ScreensSettingsDA
             _DBCommand.ExecuteNonQuery()
 
         Catch ex As Exception
-
+            Throw
         Finally
             If _DBConnection.State = ConnectionState.Open Then _DBConnection.Close()
 
@@ -80,8 +80,9 @@ Public Class ScreensSettingsDA
         Finally
             _DBConnection.Close()
         End Try
-        ' This is reached only after a failure, and the function then returns Nothing.
+        ' This is reached only after a failure, and the function then returns the table as filled so far.
         Debug.Print(_DataTable.Rows.Count)
+        Return _DataTable
 
     End Function
     ''' <summary>
