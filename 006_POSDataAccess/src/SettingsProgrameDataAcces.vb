@@ -66,9 +66,12 @@ Public Class SettingsProgrameDataAcces
                 Do While myreader.Read
 
                 Loop
+                myreader.Close()
             End Using
         Catch ex As Exception
 
+        Finally
+            conn.Close()
         End Try
     End Function
     ''' <summary>
@@ -113,11 +116,11 @@ Public Class SettingsProgrameDataAcces
         Return DT
     End Function
     ''' <summary>
-    ''' Each label setter below writes one fixed setting ID of till 1: 38 company, 39 barcode, 40
-    ''' code, 41 phone number, 42 note, 43 print on save, 48 price, 49 product name, 50 A10 printer,
-    ''' 51 A4 printer. None of them filters on company or branch, so till 1 is updated in every
-    ''' company and branch. The return value is never assigned, so callers always get Nothing, and
-    ''' errors are caught and dropped.
+    ''' Each label setter below writes one fixed setting ID of the current till, company and branch:
+    ''' 38 company, 39 barcode, 40 code, 41 phone number, 42 note, 43 print on save, 48 price,
+    ''' 49 product name, 50 A10 printer, 51 A4 printer. The return value is never assigned, so
+    ''' callers always get Nothing. Errors are caught and dropped, except in printCompanyOnLabel,
+    ''' which passes them on to the caller.
     ''' </summary>
     Public Shared Function printCompanyOnLabel(ByVal company) As String
         Dim Con As New SqlConnection(ConStr)
@@ -125,13 +128,16 @@ Public Class SettingsProgrameDataAcces
         cmd.Connection = Con
         cmd.CommandText = "UPDATE    SettingsProgram " _
                         & " SET      Status = @Status " _
-                        & " WHERE    (PointNumber = 1) AND (ID = 38) "
+                        & " WHERE    (PointNumber = @PointNumber) AND (ID = 38) AND CompID = @CompID AND BranchID = @BranchID "
         cmd.Parameters.AddWithValue("@Status", company)
+        cmd.Parameters.AddWithValue("@PointNumber", PointNumber)
+        cmd.Parameters.AddWithValue("@CompID", GlobalData.CompanyID)
+        cmd.Parameters.AddWithValue("@BranchID", GlobalData.BranchNo)
         Try
             Con.Open()
             cmd.ExecuteNonQuery()
         Catch ex As Exception
-
+            Throw
         Finally
             If Con.State = ConnectionState.Open Then Con.Close()
         End Try
@@ -170,8 +176,11 @@ Public Class SettingsProgrameDataAcces
         cmd.Connection = Con
         cmd.CommandText = "UPDATE    SettingsProgram" _
                         & " SET      Status = @Status" _
-                        & " WHERE    (PointNumber = 1) AND (ID = 39)"
+                        & " WHERE    (PointNumber = @PointNumber) AND (ID = 39) AND CompID = @CompID AND BranchID = @BranchID"
         cmd.Parameters.AddWithValue("@Status", barcode)
+        cmd.Parameters.AddWithValue("@PointNumber", PointNumber)
+        cmd.Parameters.AddWithValue("@CompID", GlobalData.CompanyID)
+        cmd.Parameters.AddWithValue("@BranchID", GlobalData.BranchNo)
         Try
             Con.Open()
             cmd.ExecuteNonQuery()
@@ -188,8 +197,11 @@ Public Class SettingsProgrameDataAcces
         cmd.Connection = Con
         cmd.CommandText = "UPDATE    SettingsProgram" _
                         & " SET      Status = @Status" _
-                        & " WHERE    (PointNumber = 1) AND (ID = 40)"
+                        & " WHERE    (PointNumber = @PointNumber) AND (ID = 40) AND CompID = @CompID AND BranchID = @BranchID"
         cmd.Parameters.AddWithValue("@Status", code)
+        cmd.Parameters.AddWithValue("@PointNumber", PointNumber)
+        cmd.Parameters.AddWithValue("@CompID", GlobalData.CompanyID)
+        cmd.Parameters.AddWithValue("@BranchID", GlobalData.BranchNo)
         Try
             Con.Open()
             cmd.ExecuteNonQuery()
@@ -206,8 +218,11 @@ Public Class SettingsProgrameDataAcces
         cmd.Connection = Con
         cmd.CommandText = "UPDATE    SettingsProgram" _
                         & " SET      Status = @Status" _
-                        & " WHERE    (PointNumber = 1) AND (ID = 41)"
+                        & " WHERE    (PointNumber = @PointNumber) AND (ID = 41) AND CompID = @CompID AND BranchID = @BranchID"
         cmd.Parameters.AddWithValue("@Status", phoneNo)
+        cmd.Parameters.AddWithValue("@PointNumber", PointNumber)
+        cmd.Parameters.AddWithValue("@CompID", GlobalData.CompanyID)
+        cmd.Parameters.AddWithValue("@BranchID", GlobalData.BranchNo)
         Try
             Con.Open()
             cmd.ExecuteNonQuery()
@@ -224,8 +239,11 @@ Public Class SettingsProgrameDataAcces
         cmd.Connection = Con
         cmd.CommandText = "UPDATE    SettingsProgram" _
                         & " SET      Status = @Status" _
-                        & " WHERE    (PointNumber = 1) AND (ID = 42)"
+                        & " WHERE    (PointNumber = @PointNumber) AND (ID = 42) AND CompID = @CompID AND BranchID = @BranchID"
         cmd.Parameters.AddWithValue("@Status", note)
+        cmd.Parameters.AddWithValue("@PointNumber", PointNumber)
+        cmd.Parameters.AddWithValue("@CompID", GlobalData.CompanyID)
+        cmd.Parameters.AddWithValue("@BranchID", GlobalData.BranchNo)
         Try
             Con.Open()
             cmd.ExecuteNonQuery()
@@ -242,8 +260,11 @@ Public Class SettingsProgrameDataAcces
         cmd.Connection = Con
         cmd.CommandText = "UPDATE    SettingsProgram" _
                         & " SET      Status = @Status" _
-                        & " WHERE    (PointNumber = 1) AND (ID = 43)"
+                        & " WHERE    (PointNumber = @PointNumber) AND (ID = 43) AND CompID = @CompID AND BranchID = @BranchID"
         cmd.Parameters.AddWithValue("@Status", printOnSave)
+        cmd.Parameters.AddWithValue("@PointNumber", PointNumber)
+        cmd.Parameters.AddWithValue("@CompID", GlobalData.CompanyID)
+        cmd.Parameters.AddWithValue("@BranchID", GlobalData.BranchNo)
         Try
             Con.Open()
             cmd.ExecuteNonQuery()
@@ -260,8 +281,11 @@ Public Class SettingsProgrameDataAcces
         cmd.Connection = Con
         cmd.CommandText = "UPDATE    SettingsProgram" _
                         & " SET      Status = @Status" _
-                        & " WHERE    (PointNumber = 1) AND (ID = 48)"
+                        & " WHERE    (PointNumber = @PointNumber) AND (ID = 48) AND CompID = @CompID AND BranchID = @BranchID"
         cmd.Parameters.AddWithValue("@Status", price)
+        cmd.Parameters.AddWithValue("@PointNumber", PointNumber)
+        cmd.Parameters.AddWithValue("@CompID", GlobalData.CompanyID)
+        cmd.Parameters.AddWithValue("@BranchID", GlobalData.BranchNo)
         Try
             Con.Open()
             cmd.ExecuteNonQuery()
@@ -278,8 +302,11 @@ Public Class SettingsProgrameDataAcces
         cmd.Connection = Con
         cmd.CommandText = "UPDATE    SettingsProgram" _
                         & " SET      Status = @Status" _
-                        & " WHERE    (PointNumber = 1) AND (ID = 49)"
+                        & " WHERE    (PointNumber = @PointNumber) AND (ID = 49) AND CompID = @CompID AND BranchID = @BranchID"
         cmd.Parameters.AddWithValue("@Status", pName)
+        cmd.Parameters.AddWithValue("@PointNumber", PointNumber)
+        cmd.Parameters.AddWithValue("@CompID", GlobalData.CompanyID)
+        cmd.Parameters.AddWithValue("@BranchID", GlobalData.BranchNo)
         Try
             Con.Open()
             cmd.ExecuteNonQuery()
@@ -296,8 +323,11 @@ Public Class SettingsProgrameDataAcces
         cmd.Connection = Con
         cmd.CommandText = "UPDATE    SettingsProgram" _
                         & " SET      Status = @Status" _
-                        & " WHERE    (PointNumber = 1) AND (ID = 50)"
+                        & " WHERE    (PointNumber = @PointNumber) AND (ID = 50) AND CompID = @CompID AND BranchID = @BranchID"
         cmd.Parameters.AddWithValue("@Status", A10)
+        cmd.Parameters.AddWithValue("@PointNumber", PointNumber)
+        cmd.Parameters.AddWithValue("@CompID", GlobalData.CompanyID)
+        cmd.Parameters.AddWithValue("@BranchID", GlobalData.BranchNo)
         Try
             Con.Open()
             cmd.ExecuteNonQuery()
@@ -314,8 +344,11 @@ Public Class SettingsProgrameDataAcces
         cmd.Connection = Con
         cmd.CommandText = "UPDATE    SettingsProgram" _
                         & " SET      Status = @Status" _
-                        & " WHERE    (PointNumber = 1) AND (ID = 51)"
+                        & " WHERE    (PointNumber = @PointNumber) AND (ID = 51) AND CompID = @CompID AND BranchID = @BranchID"
         cmd.Parameters.AddWithValue("@Status", A4)
+        cmd.Parameters.AddWithValue("@PointNumber", PointNumber)
+        cmd.Parameters.AddWithValue("@CompID", GlobalData.CompanyID)
+        cmd.Parameters.AddWithValue("@BranchID", GlobalData.BranchNo)
         Try
             Con.Open()
             cmd.ExecuteNonQuery()
@@ -333,7 +366,7 @@ Public Class SettingsProgrameDataAcces
     Public Shared Function GetAllPrinterSettings() As Array
         Dim Con As New SqlConnection(ConStr)
         Dim cmd As New SqlCommand
-        cmd.CommandText = "SELECT    Status FROM SettingsProgram " _
+        cmd.CommandText = "SELECT    ID, Status FROM SettingsProgram " _
                         & " WHERE (ID >= 38 AND ID <= 43 OR  ID >= 48 AND ID <= 51) " _
                         & " AND (PointNumber = @PointNumber) and CompID = @CompID and BranchID = @BranchID   "
         ' PointNumber here is the module property, so each call does a fresh till lookup.
@@ -348,12 +381,15 @@ Public Class SettingsProgrameDataAcces
         If dr.HasRows Then
             Dim index As Integer = 0
             Do While dr.Read
-                ' Slot n holds the nth row read. If fewer rows come back, the trailing slots stay
-                ' Nothing.
-                array(index) = dr("Status").ToString
+                ' Slot n holds setting ID 38 + n for n up to 5 and ID 42 + n from 6 on. A slot whose
+                ' row is missing stays Nothing.
+                Dim id As Integer = CInt(dr("ID"))
+                array(If(id <= 43, id - 38, id - 42)) = dr("Status").ToString
                 index = index + 1
             Loop
         End If
+        dr.Close()
+        Con.Close()
         Return array
     End Function
 End Class
