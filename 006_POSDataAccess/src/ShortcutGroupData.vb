@@ -117,8 +117,9 @@ Public Class ShortcutGroupData
                           " where 1=1 "
 
         If Trim(MyWhere) <> "" Then
-            com.CommandText &= MyWhere & " " & MyOrder
+            com.CommandText &= MyWhere
         End If
+        com.CommandText &= " " & MyOrder
 
         da.SelectCommand = com
         da.Fill(ds)
