@@ -132,13 +132,13 @@ Public Class SubCategoryData
         Cmd.Parameters.AddWithValue("@CompID", CompId)
         Cmd.Parameters.AddWithValue("@BranchID", BranchId)
 
-        ' Any exception is swallowed and nothing is returned, so the caller gets no sign of
-        ' failure.
+        ' Any exception is passed on to the caller, so a failed update is not mistaken for
+        ' success.
         Try
             Con.Open()
             Cmd.ExecuteNonQuery()
         Catch ex As Exception
-
+            Throw
         Finally
             If Con.State = ConnectionState.Open Then Con.Close()
         End Try
@@ -162,12 +162,12 @@ Public Class SubCategoryData
         Cmd.Parameters.AddWithValue("@CompID", CompId)
         Cmd.Parameters.AddWithValue("@BranchID", BranchId)
 
-        ' Errors from the stored procedure are swallowed, as in the update.
+        ' Errors from the stored procedure are passed on to the caller, as in the update.
         Try
             Con.Open()
             Cmd.ExecuteNonQuery()
         Catch ex As Exception
-
+            Throw
         Finally
             If Con.State = ConnectionState.Open Then Con.Close()
         End Try
@@ -387,7 +387,7 @@ Public Shared Function SelectAll_SubCategoryInformations(ByVal CompId As Integer
         ' The result is used to route the invoice to each subcategory's printers.
         Cmd.CommandText = "SELECT DISTINCT SlaveInv.Sub_Cat_ID, SubCategories.Sub_Cat_Printer, SubCategories.Secondary_Printer " & vbCrLf &
                           "FROM SlaveInv " & vbCrLf &
-                          "INNER JOIN SubCategories ON SlaveInv.Sub_Cat_ID = SubCategories.Sub_Cat_ID and SlaveInv.BranchNo = SubCategories.BranchID" & vbCrLf &
+                          "INNER JOIN SubCategories ON SlaveInv.Sub_Cat_ID = SubCategories.Sub_Cat_ID and SlaveInv.BranchNo = SubCategories.BranchID and SlaveInv.CompID = SubCategories.CompID" & vbCrLf &
                           "WHERE (SlaveInv.Inv_No = @InvNo) AND (SlaveInv.POSNo = @POSNo)  " &
                           " AND SlaveInv.CompID = @CompID  AND SlaveInv.BranchNo = @BranchNo "
         Cmd.Parameters.AddWithValue("@InvNo", InvoiceNumber)
