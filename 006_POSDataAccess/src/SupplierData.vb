@@ -72,7 +72,7 @@ Public Class SupplierData
     End Function
 
     ''' <summary>
-    ''' Any exception is discarded, and the call returns Nothing whether or not a row changed.
+    ''' Any exception is passed on to the caller. The call returns Nothing whether or not a row changed.
     ''' </summary>
     Public Shared Function UpdateSupplier( _
            ByVal SupID As Integer, ByVal SupName As String, ByVal SupAddress As String, _
@@ -116,6 +116,7 @@ Public Class SupplierData
             cmd.ExecuteNonQuery()
 
         Catch ex As Exception
+            Throw
         Finally
             If cn.State = ConnectionState.Open Then cn.Close()
 
@@ -124,7 +125,7 @@ Public Class SupplierData
     End Function
 
     ''' <summary>
-    ''' Any exception is discarded, and the call returns Nothing whether or not a row was deleted.
+    ''' Any exception is passed on to the caller. The call returns Nothing whether or not a row was deleted.
     ''' </summary>
     Public Shared Function DeleteSupplier( _
            ByVal SupID As Integer, ByVal CompID As Integer, ByVal BranchNo As Integer)
@@ -143,6 +144,7 @@ Public Class SupplierData
             cmd.ExecuteNonQuery()
 
         Catch ex As Exception
+            Throw
         Finally
             If cn.State = ConnectionState.Open Then cn.Close()
 
@@ -174,10 +176,11 @@ Public Class SupplierData
 
         Try
             MyDataAdapter.SelectCommand = cmd
-            ' Fill opens and closes the connection itself. On failure the caller gets an empty
-            ' DataSet, not Nothing.
+            ' Fill opens and closes the connection itself. On failure the exception reaches the
+            ' caller.
             MyDataAdapter.Fill(Ds)
         Catch ex As Exception
+            Throw
         End Try
         Return Ds
 
@@ -259,11 +262,13 @@ Public Class SupplierData
         Try
             cn.Open()
             cmd.ExecuteScalar()
-            ' MAX returns NULL when no supplier matches. Converting DBNull to Integer throws, and
-            ' the Catch falls through, so the function returns 0. Any other error also returns 0.
+            ' MAX returns NULL when no supplier matches, and the function then returns 0. Any
+            ' other error reaches the caller.
+            If IsDBNull(cmd.Parameters("@SupID").Value) Then Return 0
             ReturnValue = cmd.Parameters("@SupID").Value
             Return ReturnValue
         Catch ex As Exception
+            Throw
         Finally
             If cn.State = ConnectionState.Open Then cn.Close()
         End Try
