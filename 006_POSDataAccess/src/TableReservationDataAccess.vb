@@ -28,6 +28,8 @@ Public Class TableReservationDataAccess
 
         Catch ex As Exception
             Debug.Print(ex.Message)
+        Finally
+            conn.Dispose()
         End Try
     End Function
 
@@ -54,6 +56,8 @@ Public Class TableReservationDataAccess
 
         Catch ex As Exception
             Debug.Print(ex.Message)
+        Finally
+            conn.Dispose()
         End Try
     End Function
 End Class
