@@ -34,6 +34,7 @@ Public Class TaxData
 
 
         Catch ex As Exception
+            Throw
         End Try
 
     End Function
@@ -70,6 +71,7 @@ Public Class TaxData
 
 
         Catch ex As Exception
+            Throw
         End Try
 
     End Function
@@ -167,6 +169,7 @@ Public Class TaxData
             Command.ExecuteNonQuery()
         Catch ex As Exception
             'some error occured.
+            Throw
         Finally
             ' State is checked because Open may have thrown before the connection ever opened.
             If Myconnection.State = ConnectionState.Open Then
