@@ -41,6 +41,7 @@ Public Class TaxTypesData
 
 
         Catch ex As Exception
+            Throw
         End Try
 
     End Function
