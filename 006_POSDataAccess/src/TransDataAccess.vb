@@ -90,6 +90,7 @@ Public Class TransDataAccess
         cmd.CommandType = CommandType.StoredProcedure
         cmd.CommandText = "Trans"
         cmd.Parameters.AddWithValue("@Types", "UpdateMaster")
+        cmd.Parameters.AddWithValue("@Master", ID)
         cmd.Parameters.AddWithValue("@Date", dDate)
         cmd.Parameters.AddWithValue("@StoreTo", StoreTo)
         cmd.Parameters.AddWithValue("@StoreFrom", FromStore)
