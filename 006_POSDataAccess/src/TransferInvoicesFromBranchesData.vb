@@ -12,11 +12,8 @@ Public Class TransferInvoicesFromBranchesData
 
     ''' <summary>
     ''' Returns the branch invoices for one branch and company whose Sell_Time is later than
-    ''' MaxInvDate, compared to the minute. CONVERT style 120 gives 'yyyy-mm-dd hh:mi:ss', and
-    ''' NVARCHAR(16) keeps 'yyyy-mm-dd hh:mi'. Because every field is zero-padded and year-first,
-    ''' the string comparison orders the same way as the dates. Seconds are dropped on both sides.
-    ''' With MaxInvDate at 10:05:59, invoices sold at 10:05:30 and 10:05:59 on the same day give
-    ''' equal strings and are not returned, while one sold at 10:06:00 is.
+    ''' MaxInvDate. Sell_Time is compared as a date and time, seconds and milliseconds included, so
+    ''' an invoice sold later in the same minute as MaxInvDate is still returned.
     ''' </summary>
     Public Shared Function GetBranchInvoices(ByVal CS As String, ByVal MaxInvDate As DateTime, ByVal Branch As Integer, ByVal CompID As Integer) As DataTable
         Dim oSqlCommand As New SqlCommand
@@ -28,12 +25,11 @@ Public Class TransferInvoicesFromBranchesData
         Try
             oSqlDataAdapter = New SqlDataAdapter
             oSqlCommand.Connection = oSqlConnection
-            sSql = "SELECT * FROM MasterInvoice   WHERE CONVERT(NVARCHAR(16), Sell_Time, 120)  >@dateString  And Branch_No = " & Branch & " And CompID = " & CompID
+            sSql = "SELECT * FROM MasterInvoice   WHERE Sell_Time > @MaxInvDate  And Branch_No = " & Branch & " And CompID = " & CompID
             oSqlCommand.CommandText = sSql
-            ' This format must stay 16 characters, year-first, with a 24-hour clock, to match the
-            ' truncated CONVERT output. A 12-hour or culture-dependent format would still be
-            ' compared as text against it.
-            oSqlCommand.Parameters.AddWithValue("@dateString", MaxInvDate.ToString("yyyy-MM-dd HH:mm"))
+            ' MaxInvDate is sent as a DateTime, so the comparison keeps its seconds and
+            ' milliseconds.
+            oSqlCommand.Parameters.AddWithValue("@MaxInvDate", MaxInvDate)
             oSqlDataAdapter.SelectCommand = oSqlCommand
             oSqlDataAdapter.Fill(oDataTable)
         Catch ex As Exception
@@ -310,12 +306,12 @@ Public Class TransferInvoicesFromBranchesData
             Tra.Commit()
         Catch ex As Exception
             booResult = 0
-            Tra.Rollback()
+            If Tra IsNot Nothing Then Tra.Rollback()
         Finally
             oSqlCommand.Dispose()
             If Not oSqlConnection.State = ConnectionState.Closed Then oSqlConnection.Close()
             oSqlConnection.Dispose()
-            Tra.Dispose()
+            If Tra IsNot Nothing Then Tra.Dispose()
         End Try
         Return booResult
     End Function
@@ -567,13 +563,13 @@ Public Class TransferInvoicesFromBranchesData
             TransferRetInvoice = booResult
         Catch ex As Exception
             booResult = 0
-            Tra.Rollback()
+            If Tra IsNot Nothing Then Tra.Rollback()
             TransferRetInvoice = booResult
         Finally
             oSqlCommand.Dispose()
             If Not oSqlConnection.State = ConnectionState.Closed Then oSqlConnection.Close()
             oSqlConnection.Dispose()
-            Tra.Dispose()
+            If Tra IsNot Nothing Then Tra.Dispose()
         End Try
         Return booResult
     End Function
@@ -783,13 +779,13 @@ Public Class TransferInvoicesFromBranchesData
             TransferCust = booResult
         Catch ex As Exception
             booResult = 0
-            Tra.Rollback()
+            If Tra IsNot Nothing Then Tra.Rollback()
             TransferCust = booResult
         Finally
             oSqlCommand.Dispose()
             If Not oSqlConnection.State = ConnectionState.Closed Then oSqlConnection.Close()
             oSqlConnection.Dispose()
-            Tra.Dispose()
+            If Tra IsNot Nothing Then Tra.Dispose()
         End Try
 
     End Function
@@ -797,8 +793,9 @@ Public Class TransferInvoicesFromBranchesData
     ''' <summary>
     ''' Returns the branch users not yet central for this branch and company. The central ids from
     ''' GetAllUsersBranch each become one "Users_ID &lt;&gt; id" test, joined with And, so central
-    ''' ids 3 and 7 leave branch users 3 and 7 out. With no central users, the filter is Users_ID =
-    ''' -1, so only a row with that id can come back. Only the central ids filter the branch rows.
+    ''' ids 3 and 7 leave branch users 3 and 7 out. With no central users, the filter is Users_ID
+    ''' &lt;&gt; -1, so every branch user whose id is neither NULL nor -1 comes back. Only the
+    ''' central ids filter the branch rows.
     ''' </summary>
     Public Shared Function GetBranchUsers(ByVal Cs As String, ByVal BranchID As Integer, ByVal CompID As Integer) As DataTable
         Dim oSqlCommand As New SqlCommand
@@ -812,7 +809,7 @@ Public Class TransferInvoicesFromBranchesData
         oDataTableUSersBranch = GetAllUsersBranch(CompID, BranchID)
         Dim Group As String = ""
         If oDataTableUSersBranch.Rows.Count = 0 Then
-            Group = "WHERE Users_ID = -1"
+            Group = "WHERE Users_ID <> -1"
         Else
             Group = "Users_ID <> " & oDataTableUSersBranch.Rows(0).Item("Users_ID")
             For i = 1 To oDataTableUSersBranch.Rows.Count - 1
@@ -867,6 +864,7 @@ Public Class TransferInvoicesFromBranchesData
                                                  oDataTableUSersBranch.Rows(i).Item("P_Price2"),
                                                  oDataTableUSersBranch.Rows(i).Item("P_Price3"),
                                                  oDataTableUSersBranch.Rows(i).Item("P_Services"),
+                                                 oDataTableUSersBranch.Rows(i).Item("P_Discount"),
                                                  oDataTableUSersBranch.Rows(i).Item("P_Current_Qnty"),
                                                  IIf(IsDBNull(oDataTableUSersBranch.Rows(i).Item("P_Min_Qnty")), 0, oDataTableUSersBranch.Rows(i).Item("P_Min_Qnty")),
                                                  oDataTableUSersBranch.Rows(i).Item("P_Max_Qnty").ToString,
@@ -894,6 +892,7 @@ Public Class TransferInvoicesFromBranchesData
                 End If
 
             Next
+            Return dtTable
         End If
 
         Return oDataTableUSersBranch
@@ -913,7 +912,7 @@ Public Class TransferInvoicesFromBranchesData
         oSqlCommand.CommandText = " Select *  FROM Products where P_ID=@P_ID"
         oSqlCommand.Connection = oSqlConnection
         Dim oDataTable As New DataTable
-        oSqlCommand.Parameters.AddWithValue("@P_ID", "9940001")
+        oSqlCommand.Parameters.AddWithValue("@P_ID", P_ID)
         Try
             oSqlDataAdapter.SelectCommand = oSqlCommand
             oSqlDataAdapter.Fill(oDataTable)
@@ -1067,7 +1066,7 @@ Public Class TransferInvoicesFromBranchesData
         Dim oSqlCommand As New SqlCommand
         Dim oSqlDataAdapter As New SqlDataAdapter
         oSqlCommand.Connection = oSqlConnection
-        oSqlCommand.CommandText = "Select *  FROM Products where P_ID='9940001'"
+        oSqlCommand.CommandText = "Select *  FROM Products"
         oSqlCommand.Connection = oSqlConnection
         Dim oDataTable As New DataTable
         Try
@@ -1138,13 +1137,13 @@ Public Class TransferInvoicesFromBranchesData
             TransferUsers = booResult
         Catch ex As Exception
             booResult = 0
-            Tra.Rollback()
+            If Tra IsNot Nothing Then Tra.Rollback()
             TransferUsers = booResult
         Finally
             oSqlCommand.Dispose()
             If Not oSqlConnection.State = ConnectionState.Closed Then oSqlConnection.Close()
             oSqlConnection.Dispose()
-            Tra.Dispose()
+            If Tra IsNot Nothing Then Tra.Dispose()
         End Try
 
     End Function
@@ -1307,13 +1306,13 @@ Public Class TransferInvoicesFromBranchesData
             TransferUsersPermissions = booResult
         Catch ex As Exception
             booResult = 0
-            Tra.Rollback()
+            If Tra IsNot Nothing Then Tra.Rollback()
             TransferUsersPermissions = booResult
         Finally
             oSqlCommand.Dispose()
             If Not oSqlConnection.State = ConnectionState.Closed Then oSqlConnection.Close()
             oSqlConnection.Dispose()
-            Tra.Dispose()
+            If Tra IsNot Nothing Then Tra.Dispose()
         End Try
 
     End Function
@@ -1321,7 +1320,7 @@ Public Class TransferInvoicesFromBranchesData
     ''' <summary>
     ''' Returns the branch customer groups not yet central for this branch and company, built like
     ''' GetBranchUsers. There is one "&lt;&gt; id" test per central group, joined with And, or
-    ''' Cust_Group_ID = -1 when there are none.
+    ''' Cust_Group_ID &lt;&gt; -1 when there are none.
     ''' </summary>
     Public Shared Function GetBranchCustomersGroup(ByVal Cs As String, ByVal BranchID As Integer, ByVal CompID As Integer) As DataTable
         Dim oSqlCommand As New SqlCommand
@@ -1340,7 +1339,7 @@ Public Class TransferInvoicesFromBranchesData
             Next
             Group = "WHERE  " & Group
         Else
-            Group = "WHERE Cust_Group_ID = -1 "
+            Group = "WHERE Cust_Group_ID <> -1 "
         End If
         Try
             oSqlCommand = New SqlCommand
@@ -1405,7 +1404,7 @@ Public Class TransferInvoicesFromBranchesData
 
     ''' <summary>
     ''' Returns the branch sale points not yet central, built the same way. An empty central list
-    ''' gives Point_ID = -1, so only a row with that id can come back.
+    ''' gives Point_ID &lt;&gt; -1, which returns every branch point whose id is neither NULL nor -1.
     ''' </summary>
     Public Shared Function GetPoints(ByVal Cs As String, ByVal BranchID As Integer, ByVal CompID As Integer) As DataTable
         Dim oSqlCommand As New SqlCommand
@@ -1424,7 +1423,7 @@ Public Class TransferInvoicesFromBranchesData
             Next
             Group = "WHERE  " & Group
         Else
-            Group = "WHERE Point_ID = -1 "
+            Group = "WHERE Point_ID <> -1 "
         End If
         Try
             oSqlCommand = New SqlCommand
@@ -1488,7 +1487,7 @@ Public Class TransferInvoicesFromBranchesData
 
     ''' <summary>
     ''' Returns the branch stores not yet central, built the same way. An empty central list gives
-    ''' Store_ID = -1, so only a row with that id can come back.
+    ''' Store_ID &lt;&gt; -1, which returns every branch store whose id is neither NULL nor -1.
     ''' </summary>
     Public Shared Function GetStore(ByVal Cs As String, ByVal BranchID As Integer, ByVal CompID As Integer) As DataTable
         Dim oSqlCommand As New SqlCommand
@@ -1507,7 +1506,7 @@ Public Class TransferInvoicesFromBranchesData
             Next
             Group = "WHERE  " & Group
         Else
-            Group = "WHERE Store_ID = -1 "
+            Group = "WHERE Store_ID <> -1 "
         End If
         Try
             oSqlCommand = New SqlCommand
@@ -1696,13 +1695,13 @@ Public Class TransferInvoicesFromBranchesData
             TransferCustGroup = booResult
         Catch ex As Exception
             booResult = 0
-            Tra.Rollback()
+            If Tra IsNot Nothing Then Tra.Rollback()
             TransferCustGroup = booResult
         Finally
             oSqlCommand.Dispose()
             If Not oSqlConnection.State = ConnectionState.Closed Then oSqlConnection.Close()
             oSqlConnection.Dispose()
-            Tra.Dispose()
+            If Tra IsNot Nothing Then Tra.Dispose()
         End Try
 
     End Function
@@ -1736,13 +1735,13 @@ Public Class TransferInvoicesFromBranchesData
             TransferMAinCategory = booResult
         Catch ex As Exception
             booResult = 0
-            Tra.Rollback()
+            If Tra IsNot Nothing Then Tra.Rollback()
             TransferMAinCategory = booResult
         Finally
             oSqlCommand.Dispose()
             If Not oSqlConnection.State = ConnectionState.Closed Then oSqlConnection.Close()
             oSqlConnection.Dispose()
-            Tra.Dispose()
+            If Tra IsNot Nothing Then Tra.Dispose()
         End Try
 
 
@@ -1797,13 +1796,13 @@ Public Class TransferInvoicesFromBranchesData
             TransferSubCategory = booResult
         Catch ex As Exception
             booResult = 0
-            Tra.Rollback()
+            If Tra IsNot Nothing Then Tra.Rollback()
             TransferSubCategory = booResult
         Finally
             oSqlCommand.Dispose()
             If Not oSqlConnection.State = ConnectionState.Closed Then oSqlConnection.Close()
             oSqlConnection.Dispose()
-            Tra.Dispose()
+            If Tra IsNot Nothing Then Tra.Dispose()
         End Try
     End Function
     ''' <summary>
@@ -1848,13 +1847,13 @@ Public Class TransferInvoicesFromBranchesData
             TransferStores = booResult
         Catch ex As Exception
             booResult = 0
-            Tra.Rollback()
+            If Tra IsNot Nothing Then Tra.Rollback()
             TransferStores = booResult
         Finally
             oSqlCommand.Dispose()
             If Not oSqlConnection.State = ConnectionState.Closed Then oSqlConnection.Close()
             oSqlConnection.Dispose()
-            Tra.Dispose()
+            If Tra IsNot Nothing Then Tra.Dispose()
         End Try
     End Function
     ''' <summary>
@@ -1907,6 +1906,8 @@ Public Class TransferInvoicesFromBranchesData
         oSqlCommand.Parameters.AddWithValue("@P_EDesc", P_EDesc)
         oSqlCommand.Parameters.AddWithValue("@P_IsActive", P_IsActive)
         oSqlCommand.Parameters.AddWithValue("@P_IsVisible", P_IsVisible)
+        oSqlCommand.Parameters.AddWithValue("@P_ImagePath", DBNull.Value)
+        oSqlCommand.Parameters.AddWithValue("@DisplayScreenImagePath", DBNull.Value)
 
         oSqlCommand.Parameters.AddWithValue("@Product_Quantity", Product_Quantity)
         oSqlCommand.Parameters.AddWithValue("@IsScale", IsScale)
@@ -2006,13 +2007,13 @@ Public Class TransferInvoicesFromBranchesData
             TransferProduct = booResult
         Catch ex As Exception
             booResult = 0
-            Tra.Rollback()
+            If Tra IsNot Nothing Then Tra.Rollback()
             TransferProduct = booResult
         Finally
             oSqlCommand.Dispose()
             If Not oSqlConnection.State = ConnectionState.Closed Then oSqlConnection.Close()
             oSqlConnection.Dispose()
-            Tra.Dispose()
+            If Tra IsNot Nothing Then Tra.Dispose()
         End Try
     End Function
     ''' <summary>
