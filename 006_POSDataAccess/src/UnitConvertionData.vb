@@ -52,6 +52,7 @@ Public Class UnitConvertionData
             Return ReturnValue
         Catch ex As Exception
             ' Handle Error
+            Throw
         Finally
             ' Close the connection
             If MyConnection.State = ConnectionState.Open Then
@@ -105,6 +106,7 @@ Public Class UnitConvertionData
             Return ReturnValue
         Catch ex As Exception
             ' Handle Error
+            Throw
         Finally
             ' Close the connection
             If MyConnection.State = ConnectionState.Open Then
@@ -208,6 +210,7 @@ Public Class UnitConvertionData
 
         Catch ex As Exception
             ' Handle Error
+            Throw
         Finally
             ' Close the connection
             If MyConnection.State = ConnectionState.Open Then
@@ -242,14 +245,17 @@ Public Class UnitConvertionData
         Try
             myConnection.Open()
             myCommand.ExecuteScalar()
-            ' On an empty table MAX gives NULL, and DBNull cannot become an Integer. The Catch
-            ' then lets the function return 0, the same as a table whose highest ID is 0.
-            ConvertionID = myCommand.Parameters("@ConvertionID").Value
+            ' On an empty table MAX gives NULL, and DBNull cannot become an Integer. That case
+            ' leaves ConvertionID at 0, the same as a table whose highest ID is 0.
+            If Not IsDBNull(myCommand.Parameters("@ConvertionID").Value) Then
+                ConvertionID = myCommand.Parameters("@ConvertionID").Value
+            End If
 
             Return ConvertionID
 
         Catch ex As Exception
             '// some error occured
+            Throw
         Finally
             If myConnection.State = ConnectionState.Open Then
                 myConnection.Close()
