@@ -39,7 +39,7 @@ Public Class UnitData
 
     ''' <summary>
     ''' No return type is declared, so this returns Object and its value is always Nothing. Errors
-    ''' are not reported to the caller.
+    ''' are passed on to the caller.
     ''' </summary>
     Public Shared Function UpdateUnit(ByVal UnitID As Integer, ByVal UnitADesc As String, ByVal UnitEDesc As String)
         Dim oCon As New SqlClient.SqlConnection(ConStr)
@@ -54,6 +54,7 @@ Public Class UnitData
             oCon.Open()
             oCmd.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         Finally
             If oCon.State = ConnectionState.Open Then oCon.Close()
         End Try
@@ -171,13 +172,14 @@ Public Class UnitData
         ' it.
         oCmd.Parameters.AddWithValue("@UnitID", Unit)
         oCmd.Parameters("@UnitID").Direction = ParameterDirection.Output
-        ' If an exception occurs, the function ends without a Return and yields 0.
+        ' If an exception occurs, it is passed on to the caller.
         Try
             oCon.Open()
             oCmd.ExecuteScalar()
             Last_Srl = oCmd.Parameters("@UnitID").Value
             Return Last_Srl
         Catch ex As Exception
+            Throw
         Finally
             If oCon.State = ConnectionState.Open Then oCon.Close()
         End Try
