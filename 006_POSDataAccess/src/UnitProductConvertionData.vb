@@ -85,10 +85,10 @@ Public Class UnitProductConvertionData
 
     End Function
     ''' <summary>
-    ''' Matches on SmallUnitBarcod using an Integer argument. No match gives an empty table, and
+    ''' Matches on SmallUnitBarcod as text. No match gives an empty table, and
     ''' exceptions are not caught here.
     ''' </summary>
-    Public Function selectUnitProductConvertion_ByID(ByVal SmallUnitBarcod As Integer) As Object
+    Public Function selectUnitProductConvertion_ByID(ByVal SmallUnitBarcod As String) As Object
         Dim cn As New SqlConnection(ConStr)
         Dim cmd As New SqlCommand
         Dim isSearchComplete As Boolean = False
@@ -129,7 +129,7 @@ Public Class UnitProductConvertionData
     ''' Removes every row with this big barcode, and a missing barcode changes nothing. It returns
     ''' Nothing even on success, and errors are swallowed.
     ''' </summary>
-    Public Function UnitProductConvertion_Delete(ByVal BigUnitBarcod As Integer) As Object
+    Public Function UnitProductConvertion_Delete(ByVal BigUnitBarcod As String) As Object
         Dim cn As New SqlConnection(ConStr)
         Dim cmd As New SqlCommand
         cmd.Connection = cn
@@ -150,7 +150,7 @@ Public Class UnitProductConvertionData
     ''' Looks up rows by big barcode. It returns an empty DataTable when none match and lets
     ''' exceptions propagate.
     ''' </summary>
-    Public Function selectUnitProductConvertion_ByBigProductBarcodID(ByVal BigUnitBarcod As Integer) As Object
+    Public Function selectUnitProductConvertion_ByBigProductBarcodID(ByVal BigUnitBarcod As String) As Object
         Dim cn As New SqlConnection(ConStr)
         Dim cmd As New SqlCommand
         Dim isSearchComplete As Boolean = False
