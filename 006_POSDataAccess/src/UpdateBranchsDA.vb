@@ -508,8 +508,8 @@ OfferQty = SOR.OfferQty,
 OfferPrice = SOR.OfferPrice
    When Not MATCHED BY TARGET 
     Then 
-    INSERT (OfferNo, SrNo, ActiveOfferPrice, ChoseItems, ItemNo, OfferQty, OfferPrice) VALUES 
-(SOR.OfferNo, SOR.SrNo, SOR.ActiveOfferPrice, SOR.ChoseItems, SOR.ItemNo, SOR.OfferQty, SOR.OfferPrice); 
+    INSERT (OfferNo, SrNo, ActiveOfferPrice, ChoseItems, ItemNo, OfferQty, OfferPrice, CompID, BranchID) VALUES 
+(SOR.OfferNo, SOR.SrNo, SOR.ActiveOfferPrice, SOR.ChoseItems, SOR.ItemNo, SOR.OfferQty, SOR.OfferPrice, SOR.CompID, SOR.BranchID); 
 "
         Com.Parameters.AddWithValue("@BranchID", BranchID)
         Com.Parameters.AddWithValue("@CompID", CompID)
@@ -573,12 +573,12 @@ Cust_Status_No = SOR. Cust_Status_No,
     Cust_Grp_No, Cust_SSN, Cust_Name, Cust_Phone, Cust_Fax, Cust_Address, 
    Cust_Email, Notes, Contact_Person, Contact_SSN, Contact_Mobile, Contact_Email, 
     Cust_Max, Cust_Status_No, Discount, Cust_Pay_Type, NeedStamp, TaxType, PriceType,  
-     Client_Identifier_ID,Register_Date,PointsCard,StartDate, EndDate,Phone2,CityID,RegionID,Cust_ID)
+     Client_Identifier_ID,Register_Date,PointsCard,StartDate, EndDate,Phone2,CityID,RegionID,Cust_ID,ExpirationCard,CVV2,country_ID,ZIP_ID,ApiVendor_id,BranchIDCallCenter,BranchID,CompID)
     VALUES  (SOR.Cust_Grp_No, SOR.Cust_SSN, SOR.Cust_Name, SOR.Cust_Phone, SOR.Cust_Fax, SOR.Cust_Address,  
  SOR.Cust_Email, SOR.Notes, SOR.Contact_Person, SOR.Contact_SSN, SOR.Contact_Mobile, SOR.Contact_Email, 
     SOR.Cust_Max, SOR.Cust_Status_No, SOR.Discount, SOR.Cust_Pay_Type, SOR.NeedStamp, SOR.TaxType, 
      SOR.PriceType,SOR.Client_Identifier_ID,SOR.Register_Date,SOR.PointsCard,SOR.StartDate,SOR.EndDate,SOR.Phone2, 
-    SOR.CityID,SOR.RegionID,SOR.Cust_ID  SOR.ExpirationCard , SOR.CVV2,SOR.country_ID,SOR.ZIP_ID,SOR.ApiVendor_id,SOR.BranchIDCallCenter,SOR.BranchID ); 
+    SOR.CityID,SOR.RegionID,SOR.Cust_ID, SOR.ExpirationCard , SOR.CVV2,SOR.country_ID,SOR.ZIP_ID,SOR.ApiVendor_id,SOR.BranchIDCallCenter,SOR.BranchID,SOR.CompID ); 
 "
         Com.Parameters.AddWithValue("@BranchID", BranchID)
         Com.Parameters.AddWithValue("@CompID", CompID)
@@ -641,12 +641,12 @@ Cust_Status_No = SOR. Cust_Status_No,
     Cust_Grp_No, Cust_SSN, Cust_Name, Cust_Phone, Cust_Fax, Cust_Address, 
    Cust_Email, Notes, Contact_Person, Contact_SSN, Contact_Mobile, Contact_Email, 
     Cust_Max, Cust_Status_No, Discount, Cust_Pay_Type, NeedStamp, TaxType, PriceType,  
-     Client_Identifier_ID,Register_Date,PointsCard,StartDate, EndDate,Phone2,CityID,RegionID,Cust_ID)
+     Client_Identifier_ID,Register_Date,PointsCard,StartDate, EndDate,Phone2,CityID,RegionID,Cust_ID,ExpirationCard,CVV2,country_ID,ZIP_ID,ApiVendor_id,BranchIDCallCenter,BranchID,CompID)
     VALUES  (SOR.Cust_Grp_No, SOR.Cust_SSN, SOR.Cust_Name, SOR.Cust_Phone, SOR.Cust_Fax, SOR.Cust_Address,  
  SOR.Cust_Email, SOR.Notes, SOR.Contact_Person, SOR.Contact_SSN, SOR.Contact_Mobile, SOR.Contact_Email, 
     SOR.Cust_Max, SOR.Cust_Status_No, SOR.Discount, SOR.Cust_Pay_Type, SOR.NeedStamp, SOR.TaxType, 
      SOR.PriceType,SOR.Client_Identifier_ID,SOR.Register_Date,SOR.PointsCard,SOR.StartDate,SOR.EndDate,SOR.Phone2, 
-    SOR.CityID,SOR.RegionID,SOR.Cust_ID  SOR.ExpirationCard , SOR.CVV2,SOR.country_ID,SOR.ZIP_ID,SOR.ApiVendor_id,SOR.BranchIDCallCenter,SOR.BranchID ); 
+    SOR.CityID,SOR.RegionID,SOR.Cust_ID, SOR.ExpirationCard , SOR.CVV2,SOR.country_ID,SOR.ZIP_ID,SOR.ApiVendor_id,SOR.BranchIDCallCenter,SOR.BranchID,SOR.CompID ); 
 "
         Com.Parameters.AddWithValue("@BranchID", BranchID)
         Com.Parameters.AddWithValue("@CompID", CompID)
@@ -781,14 +781,14 @@ When Not MATCHED BY TARGET
  AllowAddNewItem, PrintProforma, AllowPrintProforma, ChangePrice, AllowChangePrice, AllowEDitPriceCustomer, AllowChangeSalePrice, PasswordChangeSalePrice,  
   ChangeTotal, PrintGiftVoucher, OnlyReturnProcess, AddIssues, AddPurchases, AddReceipts, AddReturnPurchases, AddTransfer, PrintBarcode, ExitFromSalesScreen,GetBackup,PasswordDeleteItems,OperSalesReport,ChangePermitions,AllowManufacturingQty
 ,Gifts,Gifts_Valus, ReceivablesSales, ShowStoreSale, ShowProducts,
- CaptenBackgroundHoldColor ,CaptenNameHoldColor ,PWDBtnSplit ,PwdChangeQty ,NoRePrintInvoices ) 
+ CaptenBackgroundHoldColor ,CaptenNameHoldColor ,PWDBtnSplit ,PwdChangeQty ,NoRePrintInvoices ,CompID ,BranchID ) 
  VALUES (SOR.User_ID, SOR.StaffMeals_Password, SOR.Sample_Password, SOR.ReturnProduct_Password, 
    SOR.DeleteItemOfGrid_Password, SOR.OpenCash_Password, SOR.Wasted_Password, 
  SOR.MaxDiscoun_Per, SOR.AllowOpenCash, 
  SOR.AllowStaffOperation, SOR.AllowSampleOperation, SOR.AllowReturnProductOperation, SOR.AllowWastedOperation, SOR.AllowDiscounOperation,SOR.PrintInvoice, SOR.AllowPrintInvoice, SOR.AllowPremissionsEdit, SOR.AllowPremissionDelete, SOR.AllowPremissionAdd, SOR.ReceiptVouchaers, SOR.AllowReceiptVouchaers, SOR.PWAddNewItem, 
  SOR.AllowAddNewItem, SOR.PrintProforma, SOR.AllowPrintProforma, SOR.ChangePrice, SOR.AllowChangePrice, SOR.AllowEDitPriceCustomer, SOR.AllowChangeSalePrice, SOR.PasswordChangeSalePrice, SOR.ChangeTotal, SOR.PrintGiftVoucher, SOR.OnlyReturnProcess, SOR.AddIssues, SOR.AddPurchases, SOR.AddReceipts, SOR.AddReturnPurchases, SOR.AddTransfer, SOR.PrintBarcode, SOR.ExitFromSalesScreen,SOR.GetBackup,SOR.PasswordDeleteItems,SOR.OperSalesReport,SOR.ChangePermitions,SOR.AllowManufacturingQty,SOR.Gifts,SOR.Gifts_Valus
 , SOR.ReceivablesSales, SOR.ShowStoreSale, SOR.ShowProducts,
-SOR.CaptenBackgroundHoldColor ,SOR.CaptenNameHoldColor ,SOR.PWDBtnSplit ,SOR.PwdChangeQty ,SOR.NoRePrintInvoices); 
+SOR.CaptenBackgroundHoldColor ,SOR.CaptenNameHoldColor ,SOR.PWDBtnSplit ,SOR.PwdChangeQty ,SOR.NoRePrintInvoices ,SOR.CompID ,SOR.BranchID); 
 "
         Com.Parameters.AddWithValue("@BranchID", BranchID)
         Com.Parameters.AddWithValue("@CompID", CompID)
