@@ -51,8 +51,8 @@ Public Class UserData
 #Region "Add User"
     Public Shared Function AddUser(ByVal Users_ID As Integer, ByVal UserLoginName As String, ByVal UserPassword As String, ByVal UserFullName As String, ByVal UserGroupNo As Integer, ByVal UserStatus As Integer, ByVal UserPhoneNumber As String, ByVal UserAddress As String, ByVal UserEmailAddress As String, ByVal UserBirthdate As Date, ByVal UserHiredDate As Date, ByVal UserLanguageID As Integer, ByVal UserImagePath As String, ByVal UserID As Integer, ByVal EndShift As Integer, ByVal CompID As Integer, ByVal BranchID As Integer)
         Dim UserActionReturnID As Integer
+        Dim sqlConnection1 As New SqlConnection(ConStr)
         Try
-            Dim sqlConnection1 As New SqlConnection(ConStr)
             Dim cmd As New SqlClient.SqlCommand
             cmd.Connection = sqlConnection1
             cmd.CommandText = "INSERT INTO Users  " &
@@ -104,6 +104,11 @@ Public Class UserData
             End If
             Return UserActionReturnID
         Catch ex As Exception
+            Throw
+        Finally
+            If sqlConnection1.State = ConnectionState.Open Then
+                sqlConnection1.Close()
+            End If
         End Try
 
     End Function
@@ -167,6 +172,7 @@ Public Class UserData
             sqlConnection1.Open()
             cmd.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         Finally
             If sqlConnection1.State = ConnectionState.Open Then
                 sqlConnection1.Close()
@@ -496,7 +502,7 @@ Public Class UserData
 
         Try
             sqlConnection1.Open()
-            cmd.ExecuteScalar()
+            DoneOrNot = cmd.ExecuteNonQuery()
         Catch ex As Exception
         Finally
             If sqlConnection1.State = ConnectionState.Open Then
@@ -552,7 +558,8 @@ Public Class UserData
                    "UserPremissions.AllowOpenCash, UserPremissions.AllowStaffOperation, UserPremissions.AllowSampleOperation, UserPremissions.AllowReturnProductOperation,  " &
                    "UserPremissions.AllowWastedOperation, UserPremissions.AllowDiscounOperation, UserPremissions.PrintInvoice, UserPremissions.AllowPrintInvoice,  " &
                    "UserPremissions.AllowPremissionsEdit, UserPremissions.AllowPremissionDelete, UserPremissions.AllowPremissionAdd, UserPremissions.ReceiptVouchaers, UserPremissions.AllowReceiptVouchaers,PWAddNewItem,AllowAddNewItem ,UserPremissions.PrintProforma,UserPremissions.AllowPrintProforma ,UserPremissions.ChangePrice ,UserPremissions.AllowChangePrice ,UserPremissions.AllowEDitPriceCustomer ,PrintGiftVoucher,OnlyReturnProcess,AddIssues, AddPurchases, AddReceipts, AddReturnPurchases, AddTransfer, PrintBarcode ,ExitFromSalesScreen,GetBackup,PasswordDeleteItems,OperSalesReport,ChangePermitions,AllowManufacturingQty,Gifts,Gifts_Valus ,ReceivablesSales ,ShowStoreSale , ShowProducts ,PwdChangeQty,isnull(NoRePrintInvoices,0)As NoRePrintInvoices, AllowTaxFree " &
-                   " FROM Users  INNER JOIN UserPremissions On Users.Users_ID = UserPremissions.User_ID  and Users.CompID = UserPremissions.CompID  WHERE (Users.Users_ID = @UserID) And (Users.User_Pw = @User_Pw) And (Users.CompID = @CompID)  AND ( @BranchID = -1 OR (Users.BranchID = @BranchID  or User_Group_No = 6 AND Users.BranchID = UserPremissions.BranchID) ) "
+                   " FROM Users  INNER JOIN UserPremissions On Users.Users_ID = UserPremissions.User_ID  and Users.CompID = UserPremissions.CompID AND Users.BranchID = UserPremissions.BranchID  WHERE (Users.Users_ID = @UserID) And (Users.User_Pw = @User_Pw) And (Users.CompID = @CompID)  AND ( @BranchID = -1 OR (Users.BranchID = @BranchID  or User_Group_No = 6 AND Users.BranchID = UserPremissions.BranchID) ) " &
+                   " ORDER BY CASE WHEN Users.BranchID = @BranchID THEN 0 ELSE 1 END "
 
             cmd.Parameters.AddWithValue("@UserID", UserID)
             cmd.Parameters.AddWithValue("@User_Pw", Password)
@@ -914,12 +921,15 @@ Public Class UserData
         Dim UserActionReturnID As Integer
         cmd.Parameters.AddWithValue("ReturnValue", UserActionReturnID)
         cmd.Parameters("ReturnValue").Direction = ParameterDirection.ReturnValue
-        sqlConnection1.Open()
-        cmd.ExecuteNonQuery()
-        UserActionReturnID = cmd.Parameters("ReturnValue").Value
-        If sqlConnection1.State = ConnectionState.Open Then
-            sqlConnection1.Close()
-        End If
+        Try
+            sqlConnection1.Open()
+            cmd.ExecuteNonQuery()
+            UserActionReturnID = cmd.Parameters("ReturnValue").Value
+        Finally
+            If sqlConnection1.State = ConnectionState.Open Then
+                sqlConnection1.Close()
+            End If
+        End Try
         Return UserActionReturnID
     End Function
 
@@ -1120,7 +1130,7 @@ Public Class UserData
             cmd.ExecuteNonQuery()
 
         Catch ex As Exception
-
+            Throw
         Finally
             If sqlConnection1.State = ConnectionState.Open Then
                 sqlConnection1.Close()
@@ -1136,7 +1146,7 @@ Public Class UserData
         Dim cmd As New SqlClient.SqlCommand
 
         cmd.Connection = sqlConnection1
-        cmd.CommandText = " If (SELECT Count (*) FROM UserPremissions WHERE ChangePermitions = 1 ) = 0 " &
+        cmd.CommandText = " If (SELECT Count (*) FROM UserPremissions WHERE ChangePermitions = 1 and CompID=@CompID and BranchID=@BranchID ) = 0 " &
                          " BEGIN" &
                          " UPDATE    UserPremissions " &
                          " SET" &
@@ -1215,7 +1225,7 @@ Public Class UserData
               "     UserPremissions.AllowPremissionDelete, UserPremissions.AllowPremissionAdd, UserPremissions.ReceiptVouchaers, ChangeTotal, " &
               " UserPremissions.AllowReceiptVouchaers,UserPremissions.PWAddNewItem,UserPremissions.AllowAddNewItem,UserPremissions.PrintProforma,UserPremissions.AllowPrintProforma ,UserPremissions.ChangePrice ,UserPremissions.AllowChangePrice ,UserPremissions.AllowEDitPriceCustomer,PrintGiftVoucher,OnlyReturnProcess,AddIssues, AddPurchases, AddReceipts, AddReturnPurchases, AddTransfer, PrintBarcode,ExitFromSalesScreen,GetBackup,PasswordDeleteItems,OperSalesReport,ChangePermitions,AllowManufacturingQty,UserPremissions.Gifts,UserPremissions.Gifts_Valus,UserPremissions.ReceivablesSales,UserPremissions.ShowStoreSale ,UserPremissions.ShowProducts,UserPremissions.CaptenBackgroundHoldColor,UserPremissions.CaptenNameHoldColor,UserPremissions.PWDBtnSplit, UserPremissions.PasswordChangeSalePrice  " &
               "   FROM         UserPremissions INNER JOIN      " &
-              " Users ON UserPremissions.User_ID = Users.Users_ID  WHERE     (Users.User_Group_No =1)   and Users.CompID=@CompID and Users.BranchID=@BranchID"
+              " Users ON UserPremissions.User_ID = Users.Users_ID and Users.CompID = UserPremissions.CompID and Users.BranchID = UserPremissions.BranchID  WHERE     (Users.User_Group_No =1)   and Users.CompID=@CompID and Users.BranchID=@BranchID"
 
         cmd.Parameters.AddWithValue("@CompID", CompID)
         cmd.Parameters.AddWithValue("@BranchID", BranchID)
@@ -1234,7 +1244,9 @@ Public Class UserData
         Dim reader As New SqlClient.SqlDataAdapter()
 
         cmd.Connection = sqlConnection1
-        cmd.CommandText = " SELECT TOP(1)UserPremissions.* FROM UserPremissions INNER JOIN Users ON UserPremissions.User_ID = Users.Users_ID WHERE (Users.User_Group_No = 2) and  (Users.CompID=1 and Users.BranchID=1) "
+        cmd.CommandText = " SELECT TOP(1)UserPremissions.* FROM UserPremissions INNER JOIN Users ON UserPremissions.User_ID = Users.Users_ID and Users.CompID = UserPremissions.CompID and Users.BranchID = UserPremissions.BranchID WHERE (Users.User_Group_No = 2) and  (Users.CompID=@CompID and Users.BranchID=@BranchID) "
+        cmd.Parameters.AddWithValue("@CompID", CompID)
+        cmd.Parameters.AddWithValue("@BranchID", BranchID)
 
         reader.SelectCommand = cmd
         reader.Fill(returnValue)
@@ -1291,8 +1303,8 @@ Public Class UserData
         cmd.CommandText = "INSERT INTO UserPremissions
 ([User_ID], [StaffMeals_Password], [Sample_Password], [ReturnProduct_Password], [DeleteItemOfGrid_Password], [OpenCash_Password], [Wasted_Password], [MaxDiscoun_Per], [AllowOpenCash], [AllowStaffOperation], [AllowSampleOperation], [AllowReturnProductOperation], [AllowWastedOperation], [AllowDiscounOperation], [PrintInvoice], [AllowPrintInvoice], [AllowPremissionsEdit], [AllowPremissionDelete], [AllowPremissionAdd], [ReceiptVouchaers], [AllowReceiptVouchaers], [PWAddNewItem], [AllowAddNewItem], [PrintProforma], [AllowPrintProforma], [ChangePrice], [AllowChangePrice], [AllowEDitPriceCustomer], [AllowChangeSalePrice], [PasswordChangeSalePrice], [ChangeTotal], [PrintGiftVoucher], [OnlyReturnProcess], [AddIssues], [AddPurchases], [AddReceipts], [AddReturnPurchases], [AddTransfer], [PrintBarcode], [ExitFromSalesScreen], [GetBackup], [PasswordDeleteItems], [OperSalesReport], [ChangePermitions], [AllowManufacturingQty], [Gifts], [Gifts_Valus], [ReceivablesSales], [ShowStoreSale], [ShowProducts], [CaptenBackgroundHoldColor], [CaptenNameHoldColor], [PWDBtnSplit], [PwdChangeQty], [NoRePrintInvoices], [CompID], [BranchID], [AllowTaxFree])
 SELECT TOP 1 @UserID, [StaffMeals_Password], [Sample_Password], [ReturnProduct_Password], [DeleteItemOfGrid_Password], [OpenCash_Password], [Wasted_Password], [MaxDiscoun_Per], [AllowOpenCash], [AllowStaffOperation], [AllowSampleOperation], [AllowReturnProductOperation], [AllowWastedOperation], [AllowDiscounOperation], [PrintInvoice], [AllowPrintInvoice], [AllowPremissionsEdit], [AllowPremissionDelete], [AllowPremissionAdd], [ReceiptVouchaers], [AllowReceiptVouchaers], [PWAddNewItem], [AllowAddNewItem], [PrintProforma], [AllowPrintProforma], [ChangePrice], [AllowChangePrice], [AllowEDitPriceCustomer], [AllowChangeSalePrice], [PasswordChangeSalePrice], [ChangeTotal], [PrintGiftVoucher], [OnlyReturnProcess], [AddIssues], [AddPurchases], [AddReceipts], [AddReturnPurchases], [AddTransfer], [PrintBarcode], [ExitFromSalesScreen], [GetBackup], [PasswordDeleteItems], [OperSalesReport], [ChangePermitions], [AllowManufacturingQty], [Gifts], [Gifts_Valus], [ReceivablesSales], [ShowStoreSale], [ShowProducts], [CaptenBackgroundHoldColor], [CaptenNameHoldColor], [PWDBtnSplit], [PwdChangeQty], [NoRePrintInvoices], @CompID, @BranchID, [AllowTaxFree]
-FROM Users INNER JOIN UserPremissions ON UserPremissions.[User_ID] = Users.[Users_ID] AND Users.BranchID = UserPremissions.BranchID
-WHERE User_Group_No = (SELECT TOP 1 User_Group_No FROM Users WHERE Users_ID = @UserID) AND Users.Users_ID <> @UserID AND Users.BranchID = @BranchID
+FROM Users INNER JOIN UserPremissions ON UserPremissions.[User_ID] = Users.[Users_ID] AND Users.BranchID = UserPremissions.BranchID AND Users.CompID = UserPremissions.CompID
+WHERE User_Group_No = (SELECT TOP 1 User_Group_No FROM Users WHERE Users_ID = @UserID AND CompID = @CompID AND BranchID = @BranchID) AND Users.Users_ID <> @UserID AND Users.BranchID = @BranchID AND Users.CompID = @CompID
 "
 
         Try
@@ -1386,7 +1398,7 @@ WHERE User_Group_No = (SELECT TOP 1 User_Group_No FROM Users WHERE Users_ID = @U
             Dim reader As New SqlClient.SqlDataAdapter()
 
             cmd.Connection = sqlConnection1
-            cmd.CommandText = "Select Users_ID, User_Login_Name, User_Full_Name, User_Pw, User_Group_No, User_Status, Language_ID, Phone_No, Email_Address, Address, User_Birthdate, Hired_Date, img_Path,EndShift  From Users Where AllowOpenCash = @User_Pw  and CompID=@CompID and BranchID=@BranchID"
+            cmd.CommandText = "Select Users_ID, User_Login_Name, User_Full_Name, User_Pw, User_Group_No, User_Status, Language_ID, Phone_No, Email_Address, Address, User_Birthdate, Hired_Date, img_Path,EndShift  From Users INNER JOIN UserPremissions ON UserPremissions.User_ID = Users.Users_ID and UserPremissions.CompID = Users.CompID and UserPremissions.BranchID = Users.BranchID Where Users.User_Pw = @User_Pw and UserPremissions.AllowOpenCash = 1  and Users.CompID=@CompID and Users.BranchID=@BranchID"
             cmd.Parameters.AddWithValue("@User_Pw", UserPassword)
             cmd.Parameters.AddWithValue("@CompID", CompID)
             cmd.Parameters.AddWithValue("@BranchID", BranchID)
@@ -1452,6 +1464,7 @@ WHERE User_Group_No = (SELECT TOP 1 User_Group_No FROM Users WHERE Users_ID = @U
         Try
             sqlConnection1.Open()
             cmd.ExecuteNonQuery()
+            ChangLangAllUser = True
         Catch ex As Exception
         Finally
             If sqlConnection1.State = ConnectionState.Open Then
@@ -1536,6 +1549,9 @@ WHERE User_Group_No = (SELECT TOP 1 User_Group_No FROM Users WHERE Users_ID = @U
             DidItWork = False
 
         Finally
+            If sqlConnection1.State = ConnectionState.Open Then
+                sqlConnection1.Close()
+            End If
         End Try
         Return DidItWork
     End Function
