@@ -45,7 +45,7 @@ Public Class UserGroupsData
     End Function
 
     ''' <summary>
-    ''' No value is ever returned, so callers get Nothing whether or not the update succeeded.
+    ''' No value is ever returned, so callers get Nothing on success; a failed update raises its error to the caller.
     ''' </summary>
     Public Shared Function UpdateUserGroup(UserGrpID As Integer, UserGrpAName As String, UserGrpEName As String)
 
@@ -65,6 +65,7 @@ Public Class UserGroupsData
             scmAdd.ExecuteNonQuery()
 
         Catch ex As Exception
+            Throw
 
         Finally
             If csCon.State = ConnectionState.Open Then
@@ -75,7 +76,7 @@ Public Class UserGroupsData
 
 
     ''' <summary>
-    ''' As in UpdateUserGroup, the result is always Nothing and errors do not reach the caller.
+    ''' As in UpdateUserGroup, the result is Nothing on success and errors reach the caller.
     ''' </summary>
     Public Shared Function DeleteUserGroup(UserGrpID As Integer)
         Dim Result As Integer
@@ -93,6 +94,7 @@ Public Class UserGroupsData
             scmAdd.ExecuteNonQuery()
 
         Catch ex As Exception
+            Throw
 
         Finally
             If csCon.State = ConnectionState.Open Then
