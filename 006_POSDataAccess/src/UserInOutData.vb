@@ -48,10 +48,9 @@ Public Class UserInOutData
         ' is matched against the user's current EndShift, not stored on the entry.
         objCommand.CommandText = "SELECT TOP (1) UserInOut.UserId, UserInOut.TodayDate, UserInOut.ActionDate, CONVERT(Varchar(50), UserInOut.ActionTime, 120) AS ActionTime, UserInOut.InOrOut, Users.EndShift FROM UserInOut INNER JOIN Users ON UserInOut.UserId = Users.Users_ID Where UserInOut.UserId = @UserID AND TodayDate = @TodayDate AND (InOrOut = 1) AND (Users.EndShift = @UserShift) ORDER BY ActionTime "
         objCommand.Parameters.AddWithValue("@UserID", UserID)
-        ' The date goes over as month-first text rather than a date value. SQL Server converts it
-        ' using the session's date format, so a day-first session would swap day and month or fail
-        ' for days above 12.
-        objCommand.Parameters.AddWithValue("@TodayDate", TodayDate.ToString("MM/dd/yyyy"))
+        ' The date goes over as a date value (its midnight, as AddUserInOut stores it), so the
+        ' session's date format plays no part.
+        objCommand.Parameters.AddWithValue("@TodayDate", TodayDate.Date)
         objCommand.Parameters.AddWithValue("@UserShift", UserShift)
         objDataAdapter.SelectCommand = objCommand
         ' The DataSet holds a single table with zero or one row.
@@ -70,7 +69,7 @@ Public Class UserInOutData
         ' the latest clock-out.
         objCommand.CommandText = "SELECT TOP (1) UserInOut.UserId, UserInOut.TodayDate, UserInOut.ActionDate, CONVERT(Varchar(50), UserInOut.ActionTime, 120) AS ActionTime, UserInOut.InOrOut, Users.EndShift FROM UserInOut INNER JOIN Users ON UserInOut.UserId = Users.Users_ID Where UserInOut.UserId = @UserID AND TodayDate = @TodayDate AND (InOrOut = 2) AND (Users.EndShift = @UserShift) ORDER BY ActionTime DESC "
         objCommand.Parameters.AddWithValue("@UserID", UserID)
-        objCommand.Parameters.AddWithValue("@TodayDate", TodayDate.ToString("MM/dd/yyyy"))
+        objCommand.Parameters.AddWithValue("@TodayDate", TodayDate.Date)
         objCommand.Parameters.AddWithValue("@UserShift", UserShift)
 
         objDataAdapter.SelectCommand = objCommand
@@ -88,7 +87,7 @@ Public Class UserInOutData
         ' The query has no user filter, so this is the earliest clock-in of that day by anyone
         ' whose EndShift matches.
         objCommand.CommandText = "SELECT TOP (1) UserInOut.UserId, UserInOut.TodayDate, UserInOut.ActionDate, CONVERT(Varchar(50), UserInOut.ActionTime, 120) AS ActionTime, UserInOut.InOrOut, Users.EndShift FROM UserInOut INNER JOIN Users ON UserInOut.UserId = Users.Users_ID Where TodayDate = @TodayDate AND (InOrOut = 1) AND (Users.EndShift = @UserShift) ORDER BY ActionTime "
-        objCommand.Parameters.AddWithValue("@TodayDate", TodayDate.ToString("MM/dd/yyyy"))
+        objCommand.Parameters.AddWithValue("@TodayDate", TodayDate.Date)
         objCommand.Parameters.AddWithValue("@UserShift", UserShift)
         objDataAdapter.SelectCommand = objCommand
         objDataAdapter.Fill(objDataSet)
@@ -104,7 +103,7 @@ Public Class UserInOutData
 
         ' This is the latest clock-out of that day across all users in the shift.
         objCommand.CommandText = "SELECT TOP (1) UserInOut.UserId, UserInOut.TodayDate, UserInOut.ActionDate, CONVERT(Varchar(50), UserInOut.ActionTime, 120) AS ActionTime, UserInOut.InOrOut, Users.EndShift FROM UserInOut INNER JOIN Users ON UserInOut.UserId = Users.Users_ID Where TodayDate = @TodayDate AND (InOrOut = 2) AND (Users.EndShift = @UserShift) ORDER BY ActionTime DESC "
-        objCommand.Parameters.AddWithValue("@TodayDate", TodayDate.ToString("MM/dd/yyyy"))
+        objCommand.Parameters.AddWithValue("@TodayDate", TodayDate.Date)
         objCommand.Parameters.AddWithValue("@UserShift", UserShift)
 
         objDataAdapter.SelectCommand = objCommand
