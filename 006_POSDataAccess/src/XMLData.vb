@@ -65,12 +65,11 @@ Public Class XMLData
             Next
 
             ' The one-argument CreateElement gives this element an empty namespace URI, unlike the
-            ' cbc elements above that were created with nsCbc. The name attribute is the raw
-            ' PaymentType number as text, so 7 gives "7". A_InvInfo writes the "012"/"022" code
-            ' from SetPaymentType instead.
+            ' cbc elements above that were created with nsCbc. The name attribute is the
+            ' "012"/"022" code from SetPaymentType, as A_InvInfo writes it.
             InvoiceTypeCode = xmlData.CreateElement("InvoiceTypeCode")
             Name = xmlData.CreateAttribute("name")
-            Name.Value = PaymentType
+            Name.Value = SetPaymentType(PaymentType)
             InvoiceTypeCode.Attributes.Append(Name)
             InvoiceTypeCode.InnerText = "388"
             Invoice.AppendChild(InvoiceTypeCode)
@@ -350,7 +349,7 @@ Public Class XMLData
         TCC.InnerText = "JOD"
         Invoice.AppendChild(TCC)
 
-        Dim ADR = xmlData.CreateElement("cbc:AdditionalDocumentReference", nsCbc)
+        Dim ADR = xmlData.CreateElement("cac:AdditionalDocumentReference", "urn:oasis:names:specification:ubl:schema:xsd:CommonAggregateComponents-2")
         Invoice.AppendChild(ADR)
 
         Dim ADRID = xmlData.CreateElement("cbc:ID", nsCbc)
@@ -365,15 +364,16 @@ Public Class XMLData
     End Function
 
     ''' <summary>
-    ''' Returns a separate document whose root is the supplier party, with no XML declaration. Every
-    ''' element in it is created in the cac namespace. Its nodes must be imported with ImportNode
+    ''' Returns a separate document whose root is the supplier party, with no XML declaration. Aggregate
+    ''' elements are created in the cac namespace and basic ones in cbc. Its nodes must be imported with ImportNode
     ''' before they can be appended to another document.
     ''' </summary>
     Public Shared Function CreateSellerData(ByVal CompTaxID As String, ByVal SellerRegistrationName As String) As XmlDocument
         Dim xmlData As XmlDocument = New XmlDocument()
         Dim AccountingSupplierParty As XmlElement
         Dim nsCac As String = "urn:oasis:names:specification:ubl:schema:xsd:CommonAggregateComponents-2"
-        AccountingSupplierParty = xmlData.CreateElement("cac:AccountSupplierParty", nsCac)
+        Dim nsCbc As String = "urn:oasis:names:specification:ubl:schema:xsd:CommonBasicComponents-2"
+        AccountingSupplierParty = xmlData.CreateElement("cac:AccountingSupplierParty", nsCac)
         xmlData.AppendChild(AccountingSupplierParty)
 
         Dim Party = xmlData.CreateElement("cac:Party", nsCac)
@@ -383,24 +383,24 @@ Public Class XMLData
         Party.AppendChild(PostalAddress)
         Dim Country = xmlData.CreateElement("cac:Country", nsCac)
         PostalAddress.AppendChild(Country)
-        Dim identificationCode = xmlData.CreateElement("cac:identificationCode", nsCac)
+        Dim identificationCode = xmlData.CreateElement("cbc:IdentificationCode", nsCbc)
         identificationCode.InnerText = "JO"
         Country.AppendChild(identificationCode)
 
         Dim PartyTaxScheme As XmlElement = xmlData.CreateElement("cac:PartyTaxScheme", nsCac)
         Party.AppendChild(PartyTaxScheme)
-        Dim CompayID = xmlData.CreateElement("cac:CompayID", nsCac)
+        Dim CompayID = xmlData.CreateElement("cbc:CompanyID", nsCbc)
         CompayID.InnerText = CompTaxID
         PartyTaxScheme.AppendChild(CompayID)
         Dim TaxScheme = xmlData.CreateElement("cac:TaxScheme", nsCac)
         PartyTaxScheme.AppendChild(TaxScheme)
-        Dim IDTax = xmlData.CreateElement("cac:ID", nsCac)
+        Dim IDTax = xmlData.CreateElement("cbc:ID", nsCbc)
         IDTax.InnerText = "VAT"
         TaxScheme.AppendChild(IDTax)
 
         Dim PartyLegalEntity As XmlElement = xmlData.CreateElement("cac:PartyLegalEntity", nsCac)
         Party.AppendChild(PartyLegalEntity)
-        Dim RegistrationName = xmlData.CreateElement("cac:RegistrationName", nsCac)
+        Dim RegistrationName = xmlData.CreateElement("cbc:RegistrationName", nsCbc)
         RegistrationName.InnerText = SellerRegistrationName
         PartyLegalEntity.AppendChild(RegistrationName)
         Return xmlData
@@ -789,8 +789,8 @@ Public Class XMLData
 
     ''' <summary>
     ''' Posts the Base64 of the XML file to the JoFotara invoices endpoint and returns the response
-    ''' body. Any exception inside the Try is swallowed and the function returns Nothing. That
-    ''' includes WebException, which WebClient raises for an HTTP error status.
+    ''' body. Any exception inside the Try is passed on to the caller. That includes
+    ''' WebException, which WebClient raises for an HTTP error status.
     ''' </summary>
     Public Shared Function GenerateJsonFile(clientId As String, secretKey As String, xmlFilePath As String) As String
         Dim webClient As New WebClient
@@ -811,7 +811,7 @@ Public Class XMLData
             Console.WriteLine(responseData)
             Return responseData
         Catch ex As Exception
-
+            Throw
         End Try
     End Function
 
@@ -873,7 +873,7 @@ Public Class XMLData
             Dim nsCac As String = "urn:oasis:names:specification:ubl:schema:xsd:CommonAggregateComponents-2"
 
             Dim Fildsname() As String = {"ProfileID", "ID", "UUID", "IssueDate"}
-            Dim Values() As String = {"reporting:1.0", InvNo, GenerateUUID(), DateTime.Now.ToString("yyyy-MM-dd")}
+            Dim Values() As String = {"reporting:1.0", InvNo, GenerateUUID(), InvDate.ToString("yyyy-MM-dd")}
             Dim InvoiceTypeCode As XmlElement
             Dim Name As XmlAttribute
             For i As Integer = 0 To Fildsname.Length - 1
@@ -894,7 +894,7 @@ Public Class XMLData
 
 
             Fildsname = {"Note", "DocumentCurrencyCode", "TaxCurrencyCode"}
-            Values = {"ملاحظات 22", "JOD", "JOD"}
+            Values = {Notes, "JOD", "JOD"}
             For i As Integer = 0 To Fildsname.Length - 1
                 Dim fieldName As String = Fildsname(i)
                 Dim value As String = Values(i)
@@ -1049,11 +1049,12 @@ Public Class XMLData
             ' saving.
             TotalSumTaxValue = dtInformation.Compute("sum(TaxV)", "")
 
-            Dim TaxTotal As XmlElement = xmlDoc.CreateElement("cac:TaxTotal")
-            Dim TaxAmount As XmlElement = xmlDoc.CreateElement("cbc:TaxAmount")
+            Dim TaxTotal As XmlElement = xmlData.CreateElement("cac", "TaxTotal", nsCac)
+            Dim TaxAmount As XmlElement = xmlData.CreateElement("cbc", "TaxAmount", nsCbc)
             TaxAmount.InnerText = TotalSumTaxValue
             TaxAmount.SetAttribute("currencyID", "JO")
             TaxTotal.AppendChild(TaxAmount)
+            Invoice.AppendChild(TaxTotal)
 
 
             Dim LegalMonetaryTotal As XmlElement = xmlData.CreateElement("cac", "LegalMonetaryTotal", "urn:oasis:names:specification:ubl:schema:xsd:CommonAggregateComponents-2")
@@ -1124,7 +1125,7 @@ Public Class XMLData
 #Region "Create Invoice Xml File"
 
     '1) A_InvInfo ......................................................... 
-    Private Shared Function A_InvInfo(ByRef xmlDoc As XmlDocument, ByRef rootElement As XmlElement, ByVal InvNo As Integer, ByVal PaymentTypeID As Short)
+    Private Shared Function A_InvInfo(ByRef xmlDoc As XmlDocument, ByRef rootElement As XmlElement, ByVal InvNo As Integer, ByVal PaymentTypeID As Short, ByVal InvDate As DateTime, ByVal Notes As String)
         ' Adds the header elements to rootElement in a fixed order. On an exception it returns
         ' False, and any elements added before the failure remain in the document.
         Dim Ok As Boolean = True
@@ -1141,7 +1142,7 @@ Public Class XMLData
             Dim nsCac As String = "urn:oasis:names:specification:ubl:schema:xsd:CommonAggregateComponents-2"
 
             Dim Fildsname() As String = {"ProfileID", "ID", "UUID", "IssueDate"}
-            Dim Values() As String = {"reporting:1.0", InvNo, GenerateUUID(), DateTime.Now.ToString("yyyy-MM-dd")}
+            Dim Values() As String = {"reporting:1.0", InvNo, GenerateUUID(), InvDate.ToString("yyyy-MM-dd")}
             For i As Integer = 0 To Fildsname.Length - 1
                 Dim fieldName As String = Fildsname(i)
                 Dim value As String = Values(i)
@@ -1163,7 +1164,7 @@ Public Class XMLData
             rootElement.AppendChild(InvoiceTypeCode)
 
             Fildsname = {"Note", "DocumentCurrencyCode", "TaxCurrencyCode"}
-            Values = {"ملاحظات 22", "JOD", "JOD"}
+            Values = {Notes, "JOD", "JOD"}
             For i As Integer = 0 To Fildsname.Length - 1
                 Dim fieldName As String = Fildsname(i)
                 Dim value As String = Values(i)
@@ -1478,7 +1479,7 @@ Public Class XMLData
             ' order in the saved XML, and moving a call reorders the document. PaymentType is
             ' narrowed to Short for this call. A value outside the Short range raises
             ' OverflowException before A_InvInfo runs, and the outer Catch reports it.
-            If Not A_InvInfo(xmlData, Invoice, InvNo, PaymentType) Then
+            If Not A_InvInfo(xmlData, Invoice, InvNo, PaymentType, InvDate, Notes) Then
                 ' Exit Try skips the save and the Ok = True below. The function then falls off its
                 ' end and returns False.
                 Exit Try
@@ -1518,10 +1519,12 @@ Public Class XMLData
                 ' XmlTaxFiles\output125.xml. Building the same number again overwrites that file.
                 xmlData.Save(folderpath & "\output" & InvNo & ".xml")
             Else
-                ' When the folder is missing and CreateFolder returns False, nothing is saved, yet
-                ' execution still reaches Ok = True below.
+                ' When the folder is missing and CreateFolder returns False, nothing is saved and
+                ' Exit Try leaves the function returning False.
                 If A_SharedClass.CreateFolder(folderpath) Then
                     xmlData.Save(folderpath & "\output" & InvNo & ".xml")
+                Else
+                    Exit Try
                 End If
             End If
             Ok = True
@@ -1562,7 +1565,7 @@ Public Class XMLData
             Dim totalPrice As Decimal = 0
             totalPrice = totalUnitPriceWitTDS - TotalDisc
 
-            If Not A_InvInfo(xmlData, Invoice, InvNo, PaymentType) Then
+            If Not A_InvInfo(xmlData, Invoice, InvNo, PaymentType, InvDate, Notes) Then
                 Exit Function
             End If
 
