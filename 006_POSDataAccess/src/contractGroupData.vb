@@ -49,8 +49,8 @@ Public Class ContractGroupData
     End Function
 
     ''' <summary>
-    ''' No return type is declared, so the caller receives Nothing. Exceptions are caught here and
-    ''' not passed on.
+    ''' No return type is declared, so the caller receives Nothing. Exceptions are passed on to the
+    ''' caller.
     ''' </summary>
     Public Shared Function UpdateContractGroup(ByVal cgID As Integer,
                                    ByVal cgName As String, ByVal cgStatus As Integer, cgDiascount As Double, CustGrpNameEng As String)
@@ -71,6 +71,7 @@ Public Class ContractGroupData
             DBCon.Open()
             DBCom.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         Finally
             If DBCon.State = ConnectionState.Open Then
                 DBCon.Close()
@@ -79,7 +80,7 @@ Public Class ContractGroupData
     End Function
 
     ''' <summary>
-    ''' Like the update, this returns Nothing and keeps any exception from the caller.
+    ''' Like the update, this returns Nothing and passes any exception on to the caller.
     ''' </summary>
     Public Shared Function DeleteContractGroup(ByVal cgID As Integer)
 
@@ -95,6 +96,7 @@ Public Class ContractGroupData
             DBCon.Open()
             DBCom.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         Finally
             If DBCon.State = ConnectionState.Open Then
                 DBCon.Close()
