@@ -54,10 +54,11 @@ Public Class Frm_Update
         Dim Infos() As String = MyInfo.Split(";")
 
         Try
-            Dim client As New System.Net.Sockets.TcpClient
-            Dim Ip = Decrypt(Infos(0))
-            Dim port = Decrypt(Infos(1))
-            client.Connect(Decrypt(Infos(0)), CInt(Decrypt(Infos(1))))
+            Using client As New System.Net.Sockets.TcpClient
+                Dim Ip = Decrypt(Infos(0))
+                Dim port = Decrypt(Infos(1))
+                client.Connect(Decrypt(Infos(0)), CInt(Decrypt(Infos(1))))
+            End Using
         Catch ex As Exception
             If lang = 2 Then
                 Message = "تعذر الاتصال بالسيرفر"
@@ -79,7 +80,21 @@ Public Class Frm_Update
             System.Net.NetworkCredential(Decrypt(Infos(2)), Decrypt(Infos(3)))
 
 
-        Dim WebString As String = WebRequestObject.DownloadString(Decrypt(Infos(4)) + "/update.txt")
+        Dim WebString As String = ""
+        Try
+            WebString = WebRequestObject.DownloadString(Decrypt(Infos(4)) + "/update.txt")
+        Catch ex As Exception
+            If lang = 2 Then
+                Message = "تعذر الاتصال بالسيرفر"
+            Else
+                Message = "Connection Failed"
+
+            End If
+            MsgBox(Message)
+            ControlBox = True
+            Me.Close()
+            Exit Sub
+        End Try
 
         Dim SR10 As System.IO.StreamReader = My.Computer.FileSystem.OpenTextFileReader(Directory.GetCurrentDirectory & "\Version.txt")
 
@@ -121,7 +136,7 @@ Public Class Frm_Update
             Dim dir2 As String
             dir2 = System.IO.Path.GetDirectoryName(Diradd00)
 
-            Dim BackupPath As String = dir2 + "\MassPos" + runtimeUpTo
+            Dim BackupPath As String = System.IO.Path.Combine(System.IO.Path.Combine(Directory.GetDirectoryRoot(Directory.GetCurrentDirectory), "MassPos"), runtimeUpTo)
             'Backup rollback
 
             My.Computer.FileSystem.CopyDirectory(Directory.GetCurrentDirectory, BackupPath, FileIO.UIOption.OnlyErrorDialogs, FileIO.UICancelOption.ThrowException)
@@ -218,6 +233,8 @@ Public Class Frm_Update
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
                         lbl_Update.Text = "Please copy the files from update Folder to runtime"
+                        ControlBox = True
+                        Exit Sub
                     End Try
 
                 End If
