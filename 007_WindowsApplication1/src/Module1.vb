@@ -32,6 +32,7 @@ Module Module1
                 r.Close()
                 Return s
             Catch ex As Exception
+                Global.System.Diagnostics.Trace.TraceError("Connection string file could not be read: " & ex.ToString())
                 Return Nothing
             End Try
         End Get
