@@ -109,4 +109,16 @@ Public Class BusinessClassesTests
         Dim rows = SalesReportMaker.Get_ReportOfGropSales(day, day, ":", ":", 4614, 1, -1).Rows
         Assert.Equal(20.0, CDbl(Assert.Single(rows.Cast(Of DataRow))("TotalPrice")))
     End Sub
+
+    <Fact>
+    Public Sub MixedCashOfATaxRateCountsACardReturnOnce()
+        db.Scalar("INSERT INTO MasterInvoice (Invoice_No, point_No, Company_No, CompID, Branch_No, payment_type_No, Sell_Date, Sell_Time) VALUES (708, 1, 1, 1, 1, 8, '2021-03-04', '2021-03-04 10:00:00')")
+        db.Scalar("INSERT INTO SlaveInv (Inv_No, POSNo, BranchNo, CompID, Item_Barcode, Qty, Sell_Price, Tax_Per) VALUES (708, 1, 1, 1, N'708', 1, 15, 0.15)")
+        db.Scalar("INSERT INTO MasterReturnsProduct (Master_No, point_No, Branch_No, ReferanceInvoiceNo, Return_Date, Return_Time) VALUES (708, 1, 1, 708, '2021-03-04', '2021-03-04 11:00:00')")
+        For Each part In {(1, 1, 4), (2, 2, 6), (3, 3, 5)}
+            db.Scalar($"INSERT INTO MixPayment (PayID, Inv_No, CompID, BranchID, Payment_Type, Payment_Value) VALUES ({part.Item1}, 708, 1, 1, {part.Item2}, {part.Item3})")
+        Next
+        Dim day = New Date(2021, 3, 4).ToShortDateString
+        Assert.Equal(15.0, CDbl(SalesReportMaker.Get_CashMulti(day, day, -1, -1, ":", ":", -1, -1, "15", -1).Rows(0)("SumCashMulti")))
+    End Sub
 End Class
