@@ -141,6 +141,14 @@ Public Class SchemaTests
     End Sub
 
     <Fact>
+    Public Sub SalesByPaymentTypeOfABranchCountItsInvoices()
+        db.Scalar("INSERT INTO MasterInvoice (Invoice_No, point_No, Company_No, CompID, Branch_No, payment_type_No, Paid_Value, Sell_Date, Sell_Time) VALUES (709, 1, 1, 1, 1, 1, 10, '2021-03-05', '2021-03-05 10:00:00')")
+        Dim day = New Date(2021, 3, 5).ToShortDateString
+        Dim cash = SalesReportMakerDataAcces.Get_VlaueOfSaleByPaymentsTypeAndRetuns(day, day, -1, -1, ":", ":", 1).Select("Pymnt_Type_ID = 1")
+        Assert.Equal(10.0, CDbl(Assert.Single(cash)("SalesValue")))
+    End Sub
+
+    <Fact>
     Public Sub InvoiceIsSavedAndTakesItsItemsOutOfStock()
         db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_SubCat_No, P_Cat_No, P_Unit_No, P_Tax, P_Price1, P_Cost, P_Current_Qnty, CompID, BranchID) VALUES (N'80', N'80', N'Tea', N'Tea', 1, 1, 1, 1, 5, 2, 10, 1, 1)")
         Dim lines As New DataTable
