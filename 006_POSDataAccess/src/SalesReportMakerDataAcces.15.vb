@@ -195,7 +195,7 @@ Partial Public Class SalesReportMakerDataAcces
                   " SlaveInv.Ptoducts_Desc LIKE '*C%') THEN ((SlaveInv.Qty * SlaveInv.Sell_Price) * (1 - SlaveInv.Discount_Per)) ELSE 0 END AS 'Others_WithDiscount',   " &
                   " CASE WHEN (SlaveInv.Ptoducts_Desc LIKE 'DA_%' OR  " &
                   " SlaveInv.Ptoducts_Desc LIKE '*D_%') AND (SlaveInv.Ptoducts_Desc NOT LIKE '*C%') THEN ((SlaveInv.Qty * SlaveInv.Sell_Price) * (SlaveInv.Discount_Per))   " &
-                  "ELSE 0 END + " &
+                  "ELSE 0 END + CASE WHEN ROW_NUMBER() OVER (PARTITION BY MasterInvoice.Sell_Date, SlaveInv.Item_Barcode ORDER BY MasterInvoice.Invoice_No) = 1 THEN " &
                   " ISNULL((SELECT     SUM((((SlaveReturnsProduct.Qty * SlaveReturnsProduct.Sell_Price) * (1 + SlaveReturnsProduct.Service_Per)))  " &
                   "                    * (1 - SlaveReturnsProduct.Discount_Per)) AS TotalReturnsValue " &
                   "                    FROM SlaveReturnsProduct " & vbCrLf &
@@ -204,7 +204,7 @@ Partial Public Class SalesReportMakerDataAcces
                   "   AND (MasterReturnsProduct.Return_Date <= @EndDate) " & vbCrLf &
                   "   AND (MasterReturnsProduct.Return_Date = MasterInvoice.Sell_Date ) " & vbCrLf &
                   "   AND (SlaveReturnsProduct.Item_Barcode  = SlaveInv.Item_Barcode )" &
-                  "                    GROUP BY MasterReturnsProduct.Return_Date),0)" &
+                  "                    GROUP BY MasterReturnsProduct.Return_Date),0) ELSE 0 END" &
                   "  AS 'DISCOUNT', SlaveInv.Ptoducts_Desc, SlaveInv.Qty, SlaveInv.Tax_Per, SlaveInv.Discount_Per, SlaveInv.Sell_Price, SlaveInv.Service_Per,  " &
                   "  CASE tax_per WHEN 0.04 THEN ((sell_price * SlaveInv.Qty * (1 - SlaveInv.Discount_Per)) * 0.04) ELSE 0 END AS 'Tax 4',  " &
                   "  CASE tax_per WHEN 0.16 THEN ((sell_price * (1 - SlaveInv.Discount_Per)) * SlaveInv.Qty * 0.16) ELSE 0 END AS ' Tax 16', SlaveInv.Inv_No " &
