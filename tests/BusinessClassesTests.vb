@@ -100,6 +100,20 @@ Public Class BusinessClassesTests
     End Sub
 
     <Fact>
+    Public Sub RoyaltySummaryAddsTheDaysReturnsOfAnItemOnce()
+        Dim today = Date.Today.ToString("yyyy-MM-dd")
+        For Each n In {4621, 4622}
+            db.Scalar($"INSERT INTO MasterInvoice (Invoice_No, point_No, Company_No, Branch_No, Sell_Date, Sell_Time) VALUES ({n}, 1, 1, 1, '{today}', '{today} 10:00:00')")
+            db.Scalar($"INSERT INTO SlaveInv (Inv_No, POSNo, BranchNo, CompID, Item_Barcode, Ptoducts_Desc, Sub_Cat_ID, Qty, Sell_Price, Discount_Per, Service_Per, Tax_Per) VALUES ({n}, 1, 1, 1, N'4621', N'Roll', 1, 1, 5, 0, 0, 0)")
+        Next
+        db.Scalar($"INSERT INTO MasterReturnsProduct (Master_No, point_No, Cashier_No, Company_No, Branch_No, Return_Date, Return_Time) VALUES (4621, 1, 1, 1, 1, '{today}', '{today} 11:00:00')")
+        db.Scalar("INSERT INTO SlaveReturnsProduct (Slave_No, PosNo, BranchNo, Item_Barcode, Qty, Sell_Price, Service_Per, Discount_Per) VALUES (4621, 1, 1, N'4621', 1, 5, 0, 0)")
+        Dim day = Date.Today.ToShortDateString
+        Dim rows = CType(SalesReportMaker.dtAllInformationForSolleLix(day, day, ":", ":"), DataTable).Select("Inv_No IN (4621, 4622)")
+        Assert.Equal(5.0, rows.Sum(Function(r) CDbl(r("DISCOUNT"))))
+    End Sub
+
+    <Fact>
     Public Sub GroupSalesOfAStorePriceTheUnitsSold()
         db.Scalar("INSERT INTO SubCategories (Sub_Cat_ID, Sub_Cat_ADesc, CompID, BranchID) VALUES (4614, N'Cups', 1, 1)")
         db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_SubCat_No, P_Current_Qnty, CompID, BranchID) VALUES (N'4614', N'4614', N'Cup', 4614, 50, 1, 1)")
