@@ -131,7 +131,7 @@ Partial Public Class SalesReportMakerDataAcces
                     " MasterWastedAndSample.Master_No,MasterWastedAndSample.MasterWS_Type, MasterWastedAndSample.Sell_Date, CONVERT(nvarchar(15), MasterWastedAndSample.Sell_Time, 8) AS Sell_Time, " &
                     " MasterWS_Type.Desc_English AS Type, Points_Informations.Point_AName AS [Point Name], Users.User_Login_Name AS Cashier " &
                     " FROM MasterWastedAndSample  " & vbCrLf &
-                    "INNER JOIN  SlaveWastedAndSample ON MasterWastedAndSample.Master_No = SlaveWastedAndSample.Master_No " & vbCrLf &
+                    "INNER JOIN  SlaveWastedAndSample ON MasterWastedAndSample.Master_No = SlaveWastedAndSample.Master_No AND MasterWastedAndSample.MasterWS_Type = SlaveWastedAndSample.MasterWS_Type " & vbCrLf &
                     "INNER JOIN  MasterWS_Type ON MasterWS_Type.MasterWS_ID = MasterWastedAndSample.MasterWS_Type " & vbCrLf &
                     "INNER JOIN  Users ON MasterWastedAndSample.Cashier_No = Users.Users_ID and MasterWastedAndSample.Company_No=Users.CompID and MasterWastedAndSample.Branch_No=Users.BranchID" & vbCrLf &
                     "INNER JOIN  Points_Informations ON Points_Informations.Point_ID = MasterWastedAndSample.point_No " & vbCrLf &
