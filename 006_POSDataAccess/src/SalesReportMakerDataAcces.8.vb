@@ -99,18 +99,21 @@ Partial Public Class SalesReportMakerDataAcces
         sqlcomm.Parameters.AddWithValue("@CompID", CompID)
         sqlcomm.Parameters.AddWithValue("@BranchID", BranchID)
         sqlcomm.Connection = sqlconn
-        Dim rdr As SqlClient.SqlDataReader
+        Dim rdr As SqlClient.SqlDataReader = Nothing
         Dim Status As Double = 0
         sqlconn.Open()
-        rdr = sqlcomm.ExecuteReader
-        If rdr.HasRows Then
-            While rdr.Read
-                ' Status must hold numeric text; the string is converted to Double on assignment.
-                Status = rdr("Status").ToString
-            End While
-        End If
-        rdr.Close()
-        sqlconn.Close()
+        Try
+            rdr = sqlcomm.ExecuteReader
+            If rdr.HasRows Then
+                While rdr.Read
+                    ' Status must hold numeric text; the string is converted to Double on assignment.
+                    Status = rdr("Status").ToString
+                End While
+            End If
+        Finally
+            If rdr IsNot Nothing Then rdr.Close()
+            sqlconn.Close()
+        End Try
         Return Status
     End Function
 
