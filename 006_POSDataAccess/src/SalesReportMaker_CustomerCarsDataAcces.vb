@@ -378,7 +378,7 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
             Cmd_Data.Parameters.AddWithValue("@End_Sell_Time", Convert.ToDateTime(EndDate & " 23:59:59"))
         End If
 
-        If (payment_type_No <> -1 AndAlso Not payment_type_No.Equals(DBNull.Value)) Then '-1 means ALL
+        If (Not payment_type_No.Equals(DBNull.Value) AndAlso payment_type_No <> -1) Then '-1 means ALL
                 ' Tax-free sales are found by a filled Tax_free_Card_No, not by the
                 ' payment_type_No column.
                 If payment_type_No <> PaymentsTypes.Tax_Free Then
