@@ -371,7 +371,7 @@ AND SlaveReturnsProduct.PosNo = MasterReturnsProduct.point_No
             cmd.Parameters.AddWithValue("@End_Sell_Time", Convert.ToDateTime(EndDate & " " & "23:59:59"))
         End If
 
-        If payment_type_No <> -1 AndAlso Not payment_type_No.Equals(DBNull.Value) Then
+        If Not payment_type_No.Equals(DBNull.Value) AndAlso payment_type_No <> -1 Then
             ' Tax_Free does not match on payment_type_No. It selects invoices that carry a
             ' tax-free card number.
             If payment_type_No <> SalesReportMaker_CustomerCarsDataAcces.PaymentsTypes.Tax_Free Then
