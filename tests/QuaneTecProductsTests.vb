@@ -222,4 +222,16 @@ Public Class QuaneTecProductsTests
         Dim items = Product.Exel(7111, 0, 1, 1).Tables(0)
         Assert.Equal("Basmati", items.Rows.Cast(Of DataRow)().Single()("P_ADesc"))
     End Sub
+    ' A label option saved on this till is read back, and another company's same till keeps its own.
+    <Fact>
+    Public Sub LabelOptionIsSavedForThisCompanyOnly()
+        db.Scalar("INSERT INTO SettingsProgram (PointNumber, ID, Description, Status, CompID, BranchID) VALUES (1, 38, 'company', 'F', 2, 1)")
+        Try
+            Product.printCompanyOnLabel("T")
+            Assert.Equal("T", CType(Product.GetAllPrinterSettings(), String())(0))
+            Assert.Equal("F", db.Scalar("SELECT Status FROM SettingsProgram WHERE ID = 38 AND CompID = 2"))
+        Finally
+            db.Scalar("DELETE FROM SettingsProgram WHERE ID = 38 AND CompID = 2")
+        End Try
+    End Sub
 End Class
