@@ -21,7 +21,7 @@ Public Class UnitProductConvertion
         Return objUnitProductCon.UnitProductConvertion_Update(SmallUnitBarcod, QuantityOfSmallUnit, BigUnitBarcod, ItemNameOfBigUnitAr, ItemNameOfBigUnitEn, QuantityOfBigUnit, BigUnitPrice)
     End Function
 
-    Public Function selectUnitProductConvertion_ByID(BigUnitBarcod As Integer)
+    Public Function selectUnitProductConvertion_ByID(BigUnitBarcod As String)
         Return objUnitProductCon.selectUnitProductConvertion_ByID(BigUnitBarcod)
     End Function
 
@@ -30,11 +30,11 @@ Public Class UnitProductConvertion
         Return objUnitProductCon.selectUnitProductConvertion()
     End Function
 
-    Public Function UnitProductConvertion_Delete(BigUnitBarcod As Integer)
+    Public Function UnitProductConvertion_Delete(BigUnitBarcod As String)
         Return objUnitProductCon.UnitProductConvertion_Delete(BigUnitBarcod)
     End Function
 
-    Public Function selectUnitProductConvertion_ByBigProductBarcodID(BigUnitBarcod As Integer)
+    Public Function selectUnitProductConvertion_ByBigProductBarcodID(BigUnitBarcod As String)
         Return objUnitProductCon.selectUnitProductConvertion_ByBigProductBarcodID(BigUnitBarcod)
     End Function
 End Class
