@@ -124,7 +124,7 @@ Public Class frm_UnitConvertion
     Private Sub btnDeleteProduct_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Delete_Product.Click
         If BigUnitBarcod = "" Then Exit Sub
         If MessageBox.Show(SharedFunction.ChangeMessages("AreyousureyouwanttoDelete"), SharedFunction.ChangeMessages("ConvertionFactorProducts"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) <> DialogResult.Yes Then Exit Sub
-        oUnitProductConvertion.UnitProductConvertion_Delete(Val(BigUnitBarcod))
+        oUnitProductConvertion.UnitProductConvertion_Delete(BigUnitBarcod)
         btnNewProduct_Click(sender, e)
         FillLists()
     End Sub
