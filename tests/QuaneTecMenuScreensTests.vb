@@ -215,6 +215,24 @@ Public Class QuaneTecMenuScreensTests
         Assert.Equal(63, CInt(unit))
     End Sub
 
+    ' An item's big unit whose barcode has 13 digits is deleted from its list.
+    <Fact>
+    Public Sub BigUnitWithAThirteenDigitBarcodeIsDeleted()
+        db.Scalar("INSERT INTO UnitProductConvertion (SmallUnitBarcod, QuantityOfSmallUnit, BigUnitBarcod, QuantityOfBigUnit) VALUES (N'6281000000017', 1, N'6281000000024', 12)")
+        OnSta(Sub()
+                  Using frm As New frm_UnitConvertion
+                      frm.Show()
+                      Dim row = frm.gvUnitProductConvertion.Rows.Cast(Of DataGridViewRow)().Single(Function(r) r.Cells("BigUnitBarcod").Value.ToString = "6281000000024")
+                      CallPrivate(frm, "gvUnitProductConvertion_CellClick", frm.gvUnitProductConvertion, New DataGridViewCellEventArgs(0, row.Index))
+                      Dim yes As New Windows.Forms.Timer With {.Interval = 200, .Enabled = True}
+                      AddHandler yes.Tick, Sub() Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList().ForEach(Sub(f) f.DialogResult = DialogResult.Yes)
+                      CallPrivate(frm, "btnDeleteProduct_Click", frm, EventArgs.Empty)
+                      yes.Dispose()
+                  End Using
+              End Sub)
+        Assert.Equal(0, CInt(db.Scalar("SELECT COUNT(*) FROM UnitProductConvertion WHERE BigUnitBarcod = N'6281000000024'")))
+    End Sub
+
     ' Two notes of an item, one with a price: the sales screen's flavour picker offers them when the
     ' item's button is pressed, and the chosen one's price is added to the item's line.
     <Fact>
