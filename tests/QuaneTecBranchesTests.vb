@@ -37,6 +37,14 @@ Public Class QuaneTecBranchesTests
         End Try
     End Sub
 
+    ' A query on the branch's database, on its own connection (the screens' workers read CS.txt).
+    Private Function AtBranch(sql As String) As Object
+        Using cn As New SqlClient.SqlConnection("Data Source=" & db.Server & ";User Id=sa;Password=pos;Initial Catalog=" & branchDb & ";"), cmd As New SqlClient.SqlCommand(sql, cn)
+            cn.Open()
+            Return cmd.ExecuteScalar()
+        End Using
+    End Function
+
     ' The head office's login, with branch 2 beside its own branch and the head office found on
     ' this machine, lists its users (the trial's dialogs closed as they come).
     <Fact>
@@ -90,12 +98,6 @@ Public Class QuaneTecBranchesTests
         For Each id In {"BR2801", "BR2802"}
             db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_Cat_No, P_SubCat_No, P_Price1, CompID, BranchID) VALUES (N'" & id & "', N'" & id & "', N'Rolls', N'Rolls', 2826, 2827, 2, 1, 1)")
         Next
-        Dim atBranch = Function(sql As String)
-                           Using cn As New SqlClient.SqlConnection("Data Source=" & db.Server & ";User Id=sa;Password=pos;Initial Catalog=" & branchDb & ";"), cmd As New SqlClient.SqlCommand(sql, cn)
-                               cn.Open()
-                               Return cmd.ExecuteScalar()
-                           End Using
-                       End Function
         Screens.OnSta(Sub()
                           Using frm As New frm_BranchesUpdate
                               frm.Show()
@@ -104,14 +106,33 @@ Public Class QuaneTecBranchesTests
                               frm.GV_TransferVouchers.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("Col_BranchNo").Value) = "2").Cells("chkCol").Value = True
                               frm.Btn_Update.PerformClick()
                               Dim until = Date.Now.AddSeconds(60)
-                              While frm.BackgroundWorker1.IsBusy AndAlso CInt(atBranch("SELECT COUNT(*) FROM Products WHERE P_ID LIKE N'BR280%'")) < 2 AndAlso Date.Now < until
+                              While frm.BackgroundWorker1.IsBusy AndAlso CInt(AtBranch("SELECT COUNT(*) FROM Products WHERE P_ID LIKE N'BR280%'")) < 2 AndAlso Date.Now < until
                                   Application.DoEvents()
                               End While
                           End Using
                       End Sub)
-        Assert.Equal("Bakery", atBranch("SELECT Cat_EDesc FROM MainCategories WHERE Cat_ID = 2826"))
-        Assert.Equal("Bread", atBranch("SELECT Sub_Cat_EDesc FROM SubCategories WHERE Sub_Cat_ID = 2827"))
-        Assert.Equal(2, CInt(atBranch("SELECT COUNT(*) FROM Products WHERE P_ID LIKE N'BR280%'")))
+        Assert.Equal("Bakery", AtBranch("SELECT Cat_EDesc FROM MainCategories WHERE Cat_ID = 2826"))
+        Assert.Equal("Bread", AtBranch("SELECT Sub_Cat_EDesc FROM SubCategories WHERE Sub_Cat_ID = 2827"))
+        Assert.Equal(2, CInt(AtBranch("SELECT COUNT(*) FROM Products WHERE P_ID LIKE N'BR280%'")))
+    End Sub
+
+    ' The branches' update with customers ticked brings the head office's customer to branch 2.
+    <Fact>
+    Public Sub BranchUpdateWithCustomersBringsTheCustomers()
+        db.Scalar("INSERT INTO Customers (Cust_ID, Cust_Name, CompID, BranchID) VALUES (2841, N'Rana', 1, 1)")
+        Screens.OnSta(Sub()
+                          Using frm As New frm_BranchesUpdate
+                              frm.Show()
+                              frm.CB_UpdateCustomer.Checked = True
+                              frm.GV_TransferVouchers.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("Col_BranchNo").Value) = "2").Cells("chkCol").Value = True
+                              frm.Btn_Update.PerformClick()
+                              Dim until = Date.Now.AddSeconds(60)
+                              While frm.BackgroundWorker1.IsBusy AndAlso AtBranch("SELECT Cust_Name FROM Customers WHERE Cust_ID = 2841") Is Nothing AndAlso Date.Now < until
+                                  Application.DoEvents()
+                              End While
+                          End Using
+                      End Sub)
+        Assert.Equal("Rana", AtBranch("SELECT Cust_Name FROM Customers WHERE Cust_ID = 2841"))
     End Sub
 
     ' A transfer of store 2 sets branch 2's stock of an item to what the head office's store 2
