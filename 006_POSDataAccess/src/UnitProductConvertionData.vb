@@ -9,7 +9,7 @@ Imports POSBuissnes
 Public Class UnitProductConvertionData
     ''' <summary>
     ''' Returns the command's return value as an Integer boxed in Object. Any exception, including
-    ''' one from converting that value, is swallowed, and the function then returns Nothing.
+    ''' one from converting that value, is passed on to the caller.
     ''' </summary>
     Public Function UnitProductConvertion_Insert(  ByVal SmallUnitBarcod As String,   ByVal QuantityOfSmallUnit As Double,   ByVal BigUnitBarcod As String,   ByVal ItemNameOfBigUnitAr As String,   ByVal ItemNameOfBigUnitEn As String,   ByVal QuantityOfBigUnit As Double,   ByVal BigUnitPrice As Double) As Object
         Dim cn As New SqlConnection(ConStr)
@@ -39,6 +39,7 @@ Public Class UnitProductConvertionData
             result = cmd.Parameters("ReturnValue").Value()
             Return result
         Catch ex As Exception
+            Throw
         Finally
             ' Open can fail before the connection opens, so the close is guarded by the connection
             ' state.
@@ -48,7 +49,7 @@ Public Class UnitProductConvertionData
 
     ''' <summary>
     ''' BigUnitBarcod is both the WHERE key and a SET value, so this cannot change a big barcode.
-    ''' Every row with that barcode is overwritten. Failures return Nothing, as in the insert.
+    ''' Every row with that barcode is overwritten. Failures are passed on, as in the insert.
     ''' </summary>
     Public Function UnitProductConvertion_Update(  ByVal SmallUnitBarcod As String,   ByVal QuantityOfSmallUnit As Double,   ByVal BigUnitBarcod As String,   ByVal ItemNameOfBigUnitAr As String,   ByVal ItemNameOfBigUnitEn As String,   ByVal QuantityOfBigUnit As Double,   ByVal BigUnitPrice As Double) As Object
         Dim cn As New SqlConnection(ConStr)
@@ -79,6 +80,7 @@ Public Class UnitProductConvertionData
             result = cmd.Parameters("ReturnValue").Value()
             Return result
         Catch ex As Exception
+            Throw
         Finally
             If cn.State = ConnectionState.Open Then cn.Close()
         End Try
@@ -127,7 +129,7 @@ Public Class UnitProductConvertionData
     End Function
     ''' <summary>
     ''' Removes every row with this big barcode, and a missing barcode changes nothing. It returns
-    ''' Nothing even on success, and errors are swallowed.
+    ''' Nothing even on success, and errors are passed on.
     ''' </summary>
     Public Function UnitProductConvertion_Delete(ByVal BigUnitBarcod As String) As Object
         Dim cn As New SqlConnection(ConStr)
@@ -142,6 +144,7 @@ Public Class UnitProductConvertionData
             cmd.ExecuteNonQuery()
 
         Catch ex As Exception
+            Throw
         Finally
             If cn.State = ConnectionState.Open Then cn.Close()
         End Try
