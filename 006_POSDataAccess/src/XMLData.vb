@@ -50,9 +50,9 @@ Public Class XMLData
             Dim Fildsname() As String = {"ProfileID", "ID", "UUID", "IssueDate"}
             ' Fildsname and Values are paired by index, so both arrays must keep the same length
             ' and order. InvNo becomes its decimal text. The UUID is a fresh GUID on every call,
-            ' so rebuilding the same invoice gives a different UUID. IssueDate is the local date
-            ' at build time in yyyy-MM-dd form.
-            Dim Values() As String = {"reporting:1.0", InvNo, GenerateUUID(), DateTime.Now.ToString("yyyy-MM-dd")}
+            ' so rebuilding the same invoice gives a different UUID. IssueDate is InvDate in
+            ' yyyy-MM-dd form.
+            Dim Values() As String = {"reporting:1.0", InvNo, GenerateUUID(), InvDate.ToString("yyyy-MM-dd")}
             Dim InvoiceTypeCode As XmlElement
             Dim Name As XmlAttribute
             For i As Integer = 0 To Fildsname.Length - 1
@@ -76,9 +76,9 @@ Public Class XMLData
 
 
             Fildsname = {"Note", "DocumentCurrencyCode", "TaxCurrencyCode"}
-            ' Every invoice carries this same fixed Note text. Both the document currency and the
+            ' The Note carries the Notes argument. Both the document currency and the
             ' tax currency are JOD.
-            Values = {"ملاحظات 22", "JOD", "JOD"}
+            Values = {Notes, "JOD", "JOD"}
             For i As Integer = 0 To Fildsname.Length - 1
                 Dim fieldName As String = Fildsname(i)
                 Dim value As String = Values(i)
@@ -329,7 +329,7 @@ Public Class XMLData
         Invoice.AppendChild(UUID)
 
         Dim IssueDate = xmlData.CreateElement("cbc:IssueDate", nsCbc)
-        IssueDate.InnerText = DateTime.Now.ToString("yyyy-MM-dd")
+        IssueDate.InnerText = InvDate.ToString("yyyy-MM-dd")
         Invoice.AppendChild(IssueDate)
 
         Dim ITypeCode = xmlData.CreateElement("cbc:InvoiceTypeCode", nsCbc)
@@ -408,9 +408,8 @@ Public Class XMLData
 
     ''' <summary>
     ''' Returns a separate document rooted at AccountingCustomerParty. Every value is fixed except
-    ''' CustomerName. schemeID takes the first entry of Fields, "NIN". AccountingContact is created
-    ''' without a namespace, unlike its cbc child. Nodes must be imported before they can be
-    ''' appended to another document.
+    ''' CustomerName. schemeID takes the first entry of Fields, "NIN". Nodes must be imported before
+    ''' they can be appended to another document.
     ''' </summary>
     Public Shared Function CreateBuyersData(ByVal CustomerName As String) As XmlDocument
 
@@ -429,7 +428,7 @@ Public Class XMLData
         Dim PartyIdentification = xmlData.CreateElement("cac:PartyIdentification", nsCac)
         Party.AppendChild(PartyIdentification)
 
-        Dim ID = xmlData.CreateElement("cac:ID", nsCac)
+        Dim ID = xmlData.CreateElement("cbc:ID", nsCbc)
         ID.SetAttribute("schemeID", Fields.First())
         ID.InnerText = "12345"
         PartyIdentification.AppendChild(ID)
@@ -465,7 +464,7 @@ Public Class XMLData
         RegistrationName.InnerText = CustomerName
         PartyLegalEntity.AppendChild(RegistrationName)
 
-        Dim AccountingContact = xmlData.CreateElement("cac:AccountingContact")
+        Dim AccountingContact = xmlData.CreateElement("cac:AccountingContact", nsCac)
         cac.AppendChild(AccountingContact)
         Dim Telephone = xmlData.CreateElement("cbc:Telephone", nsCbc)
         Telephone.InnerText = "962123456789"
@@ -887,7 +886,7 @@ Public Class XMLData
 
             InvoiceTypeCode = xmlData.CreateElement("InvoiceTypeCode")
             Name = xmlData.CreateAttribute("name")
-            Name.Value = PaymentType
+            Name.Value = SetPaymentType(PaymentType)
             InvoiceTypeCode.Attributes.Append(Name)
             InvoiceTypeCode.InnerText = "388"
             Invoice.AppendChild(InvoiceTypeCode)
