@@ -26,6 +26,14 @@ Public Class BusinessClassesTests
         Assert.Equal(0, User.GetUserPermissionInformations_ByID(99, 1, 1).Tables(0).Rows.Count)
     End Sub
 
+    ' A user number that another branch also has rights for: the login at branch 1 reads branch 1's.
+    <Fact>
+    Public Sub LoginReadsTheRightsOfTheUsersOwnBranch()
+        db.Scalar("INSERT INTO Users (Users_ID, User_Login_Name, User_Full_Name, User_Pw, User_Group_No, User_Status, Language_ID, CompID, BranchID) VALUES (3701, N'b3701', N'B', N'pw3701', 2, 1, 1, 1, 1)")
+        db.Scalar("INSERT INTO UserPremissions (User_ID, CompID, BranchID, AllowOpenCash) VALUES (3701, 1, 2, 0), (3701, 1, 1, 1)")
+        Assert.True(CBool(User.GetUserInformations_ByIDAndPassword(3701, "pw3701", 1, 1).Tables(0).Rows(0)("AllowOpenCash")))
+    End Sub
+
     <Fact>
     Public Sub LoginLoadsThePointSettingsIntoTheScreensVariables()
         Dim v(86) As Object
