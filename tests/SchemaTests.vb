@@ -140,6 +140,17 @@ Public Class SchemaTests
         Assert.Equal(15.0, Math.Round(CDbl(row("TaxValue")), 2))
     End Sub
 
+    ' The report's items of an invoice of till 2, filtered by its letter barcode, are that
+    ' invoice's line: the till asked for is kept and the barcode is compared as text.
+    <Fact>
+    Public Sub InvoiceItemsOfAnotherTillAreFoundByTheirBarcode()
+        db.Scalar("INSERT INTO MasterInvoice (Invoice_No, point_No, Branch_No, Company_No, Cashier_No, Customer_No, payment_type_No, Sell_Date, Sell_Time) VALUES (87, 2, 1, 1, 1, 1, 1, '2023-02-07', '2023-02-07 10:00:00')")
+        db.Scalar("INSERT INTO SubCategories (Sub_Cat_ID, Sub_Cat_ADesc, Sub_Cat_EDesc, Cat_No, CompID, BranchID) VALUES (8701, N'Cold', N'Cold', 1, 1, 1)")
+        db.Scalar("INSERT INTO SlaveInv (Inv_No, POSNo, BranchNo, CompID, IndexRow, Item_Barcode, Qty, Sell_Price, Unit_Price, Sub_Cat_ID) VALUES (87, 2, 1, 1, 1, N'A87', 1, 10, 1, 8701)")
+        Dim items = SalesReportMakerDataAcces.dtGetSlaveInvInformation(87, "Select All", "A87", True, 2, "", "", -1)
+        Assert.Equal("A87", items.Rows.Cast(Of DataRow)().Single()("Item_Barcode"))
+    End Sub
+
     <Fact>
     Public Sub SalesByPaymentTypeOfABranchCountItsInvoices()
         db.Scalar("INSERT INTO MasterInvoice (Invoice_No, point_No, Company_No, CompID, Branch_No, payment_type_No, Paid_Value, Sell_Date, Sell_Time) VALUES (709, 1, 1, 1, 1, 1, 10, '2021-03-05', '2021-03-05 10:00:00')")
