@@ -151,6 +151,16 @@ Public Class SchemaTests
         Assert.Equal("A87", items.Rows.Cast(Of DataRow)().Single()("Item_Barcode"))
     End Sub
 
+    ' An end discount of 0 bounds nothing; 0.5 leaves out the line discounted by 60%.
+    <Fact>
+    Public Sub SalesTotalsKeepToTheUpperDiscountBound()
+        db.Scalar("INSERT INTO MasterInvoice (Invoice_No, point_No, Branch_No, Company_No, Sell_Date, Sell_Time) VALUES (88, 3, 1, 1, '2023-02-08', '2023-02-08 10:00:00')")
+        db.Scalar("INSERT INTO SlaveInv (Inv_No, POSNo, BranchNo, IndexRow, Item_Barcode, Qty, Sell_Price, Discount_Per) VALUES (88, 3, 1, 1, N'88', 1, 10, 0), (88, 3, 1, 2, N'88', 1, 10, 0.6)")
+        Dim total = Function(bound As Double) CDbl(SalesReportMakerDataAcces.dtAllCostAndTotalPayment("08/02/2023", "08/02/2023", ":", ":", -1, -1, -1, -1, -1, "Select All", 0, bound, 3, -1, "").Rows(0)("TotalPrice"))
+        Assert.Equal(14.0, Math.Round(total(0), 2))
+        Assert.Equal(10.0, Math.Round(total(0.5), 2))
+    End Sub
+
     <Fact>
     Public Sub SalesByPaymentTypeOfABranchCountItsInvoices()
         db.Scalar("INSERT INTO MasterInvoice (Invoice_No, point_No, Company_No, CompID, Branch_No, payment_type_No, Paid_Value, Sell_Date, Sell_Time) VALUES (709, 1, 1, 1, 1, 1, 10, '2021-03-05', '2021-03-05 10:00:00')")
