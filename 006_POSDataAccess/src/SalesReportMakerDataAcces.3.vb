@@ -85,7 +85,7 @@ Partial Public Class SalesReportMakerDataAcces
             Cmd.Parameters.AddWithValue("@StartDiscount_Per", StartDiscount_Per)
         End If
 
-        If Not CarNumber.Equals("") AndAlso Not CarNumber = -1 Then
+        If Not CarNumber.Equals("") AndAlso Not CarNumber = "-1" Then
             Cmd.CommandText &= " And (SlaveInv.Cust_CarNumber = @Cust_CarNumber) "
             Cmd.Parameters.AddWithValue("@Cust_CarNumber", CarNumber)
         End If
