@@ -61,7 +61,7 @@ Partial Public Class SalesReportMakerDataAcces
 
         ' Nothing, DBNull and -1 all mean "any payment type".
         If Not IsNothing(payment_type_No) Then
-            If Not payment_type_No = -1 AndAlso Not payment_type_No.Equals(DBNull.Value) Then
+            If Not payment_type_No.Equals(DBNull.Value) AndAlso Not payment_type_No = -1 Then
                 ' Tax-free invoices are picked by a stored tax-free card number, not by
                 ' payment_type_No.
                 If Not payment_type_No = SalesReportMaker_CustomerCarsDataAcces.PaymentsTypes.Tax_Free Then
