@@ -32,8 +32,8 @@ Partial Public Class SalesReportMakerDataAcces
                                         INNER JOIN Products ON Products.P_Barcode =SlaveInv.Item_Barcode AND Products.BranchID =SlaveInv.BranchNo     WHERE  MasterInvoice.Sell_Time  >=  @Start_Sell_Time  And    MasterInvoice.Sell_Time  <=  @End_Sell_Time   "
 
         ' StartDate and StarTime are joined as text and parsed by CDate under the current culture.
-        ' An empty time means the start of StartDate.
-        If StarTime.ToString.Trim = "" Then
+        ' An empty time, or the empty mask ":", means the start of StartDate.
+        If StarTime.ToString.Trim(" "c, ":"c) = "" Then
             Cmd.Parameters.AddWithValue("@Start_Sell_Time", CDate(StartDate & " " & "00:00"))
         Else
             Cmd.Parameters.AddWithValue("@Start_Sell_Time", CDate(StartDate & " " & StarTime))
@@ -41,7 +41,7 @@ Partial Public Class SalesReportMakerDataAcces
 
 
         ' An empty end time becomes 23:59:59 of EndDate.
-        If EndTime.ToString.Trim = "" Then
+        If EndTime.ToString.Trim(" "c, ":"c) = "" Then
             Cmd.Parameters.AddWithValue("@End_Sell_Time", CDate(EndDate & " " & "23:59:59"))
         Else
             Cmd.Parameters.AddWithValue("@End_Sell_Time", CDate(EndDate & " " & EndTime))
