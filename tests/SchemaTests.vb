@@ -161,6 +161,17 @@ Public Class SchemaTests
         Assert.Equal(10.0, Math.Round(total(0.5), 2))
     End Sub
 
+    ' The full search with the time boxes left empty (":") covers the whole day, its last
+    ' minute too.
+    <Fact>
+    Public Sub FullSalesSearchWithoutTimesTakesTheLastMinute()
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_SubCat_No, P_Cat_No, P_Unit_No, P_Tax, P_Price1, CompID, BranchID) VALUES (N'89', N'89', N'Tea', N'Tea', 1, 1, 1, 1, 5, 1, 1)")
+        db.Scalar("INSERT INTO MasterInvoice (Invoice_No, point_No, Branch_No, Company_No, Cashier_No, Customer_No, Sell_Date, Sell_Time) VALUES (89, 1, 1, 1, 1, 1, '2023-02-09', '2023-02-09 23:59:30')")
+        db.Scalar("INSERT INTO SlaveInv (Inv_No, POSNo, BranchNo, IndexRow, Item_Barcode, Qty, Sell_Price) VALUES (89, 1, 1, 1, N'89', 1, 5)")
+        Dim found = SalesReportMakerDataAcces.dtAllMasterInvoicesFullSearch("09/02/2023", "09/02/2023", ":", ":", -1, -1, -1, -1, "-1", -1, -1, 0, 0, -1, -1, "Invoice_No", "", 0, 0, 0, 0, -1, -1, False)
+        Assert.Equal(89, CInt(found.Rows.Cast(Of DataRow)().Single()("Invoice_No")))
+    End Sub
+
     <Fact>
     Public Sub SalesByPaymentTypeOfABranchCountItsInvoices()
         db.Scalar("INSERT INTO MasterInvoice (Invoice_No, point_No, Company_No, CompID, Branch_No, payment_type_No, Paid_Value, Sell_Date, Sell_Time) VALUES (709, 1, 1, 1, 1, 1, 10, '2021-03-05', '2021-03-05 10:00:00')")
