@@ -74,7 +74,7 @@ Partial Public Class SalesReportMakerDataAcces
             comm.Parameters.AddWithValue("@Sub_Cat_ID", Sub_Cat_ID)
 
         End If
-        If Item_Barcode <> -1 And Item_Barcode IsNot Nothing Then
+        If Item_Barcode <> "-1" And Item_Barcode IsNot Nothing Then
             Stmnt += " AND (SlaveInv.Item_Barcode = @Item_Barcode)"
             comm.Parameters.AddWithValue("@Item_Barcode", Item_Barcode)
         End If
