@@ -169,7 +169,7 @@ Partial Public Class SalesReportMakerDataAcces
             sqlcomm.Parameters.AddWithValue("@Sub_Cat_ID", Sub_Cat_ID)
         End If
 
-        If (Item_Barcode <> -1) And (Item_Barcode IsNot Nothing) Then
+        If (Item_Barcode <> "-1") And (Item_Barcode IsNot Nothing) Then
             sqlstr &= " AND (SlaveWastedAndSample.Item_Barcode = @Item_Barcode) "
             sqlcomm.Parameters.AddWithValue("@Item_Barcode", Item_Barcode)
         End If
@@ -327,7 +327,7 @@ Partial Public Class SalesReportMakerDataAcces
             sqlcomm.Parameters.AddWithValue("@Sub_Cat_ID", Sub_Cat_ID)
         End If
 
-        If (Item_Barcode <> -1) And (Item_Barcode IsNot Nothing) Then
+        If (Item_Barcode <> "-1") And (Item_Barcode IsNot Nothing) Then
             sqlstr &= " AND (SlaveWastedAndSample.Item_Barcode = @Item_Barcode) "
             sqlcomm.Parameters.AddWithValue("@Item_Barcode", Item_Barcode)
         End If
