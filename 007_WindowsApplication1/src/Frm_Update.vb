@@ -52,6 +52,7 @@ Public Class Frm_Update
         Dim MyInfo As String = POSDataAccess.RestDataAcces.MyInfo()
 
         Dim Infos() As String = MyInfo.Split(";")
+        Dim WebString As String = ""
 
         Try
             Using client As New System.Net.Sockets.TcpClient
@@ -59,29 +60,13 @@ Public Class Frm_Update
                 Dim port = Decrypt(Infos(1))
                 client.Connect(Decrypt(Infos(0)), CInt(Decrypt(Infos(1))))
             End Using
-        Catch ex As Exception
-            If lang = 2 Then
-                Message = "تعذر الاتصال بالسيرفر"
-            Else
-                Message = "Connection Failed"
-
-            End If
-            MsgBox(Message)
-            ControlBox = True
-            Me.Close()
-            Exit Sub
-        End Try
+            Dim WebRequestObject = New System.Net.WebClient()
 
 
-        Dim WebRequestObject = New System.Net.WebClient()
+            WebRequestObject.Credentials = New _
+                System.Net.NetworkCredential(Decrypt(Infos(2)), Decrypt(Infos(3)))
 
 
-        WebRequestObject.Credentials = New _
-            System.Net.NetworkCredential(Decrypt(Infos(2)), Decrypt(Infos(3)))
-
-
-        Dim WebString As String = ""
-        Try
             WebString = WebRequestObject.DownloadString(Decrypt(Infos(4)) + "/update.txt")
         Catch ex As Exception
             If lang = 2 Then
@@ -125,7 +110,6 @@ Public Class Frm_Update
 
             Dim runtimeUpTo As String = ""
             runtimeUpTo = "RuntimeUpTo" & DateTime.Now.ToString("dd-MM-yyyy") & "-" & Date.Now.Hour & "-" & Date.Now.Minute & "-" & Date.Now.Second
-            Dim Diradd00 As String = Directory.GetCurrentDirectory
 
             If My.Computer.FileSystem.DirectoryExists(Directory.GetDirectoryRoot(Directory.GetCurrentDirectory) & "\MassPos") = False Then
 
@@ -133,10 +117,7 @@ Public Class Frm_Update
 
             End If
 
-            Dim dir2 As String
-            dir2 = System.IO.Path.GetDirectoryName(Diradd00)
-
-            Dim BackupPath As String = System.IO.Path.Combine(System.IO.Path.Combine(Directory.GetDirectoryRoot(Directory.GetCurrentDirectory), "MassPos"), runtimeUpTo)
+            Dim BackupPath As String = Directory.GetDirectoryRoot(Directory.GetCurrentDirectory) & "\MassPos\" & runtimeUpTo
             'Backup rollback
 
             My.Computer.FileSystem.CopyDirectory(Directory.GetCurrentDirectory, BackupPath, FileIO.UIOption.OnlyErrorDialogs, FileIO.UICancelOption.ThrowException)
