@@ -379,13 +379,11 @@ Public Class SettingsProgrameDataAcces
         Con.Open()
         dr = cmd.ExecuteReader
         If dr.HasRows Then
-            Dim index As Integer = 0
             Do While dr.Read
                 ' Slot n holds setting ID 38 + n for n up to 5 and ID 42 + n from 6 on. A slot whose
                 ' row is missing stays Nothing.
                 Dim id As Integer = CInt(dr("ID"))
                 array(If(id <= 43, id - 38, id - 42)) = dr("Status").ToString
-                index = index + 1
             Loop
         End If
         dr.Close()
