@@ -1,4 +1,4 @@
-// Stand-in for the web APIs that 005_APIProject calls (the customer API: list and add customers of
+// Stand-in for the web APIs that APIProject calls (the customer API: list and add customers of
 // an api_key; the cloud server that takes the invoices that 002 transfers) and for the SMS gateway
 // that 002's Frm_SMS sends to (GET /sms with msg and mobile_number). It listens on this
 // machine only, at the address given as the first argument (default http://127.0.0.1:5080/), and

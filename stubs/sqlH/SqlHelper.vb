@@ -1,6 +1,6 @@
 ' Stand-in for the SqlHelper class of the outside library sqlH (a data-access helper over
 ' System.Data.SqlClient), which is not in the first commit. Only the members that
-' 006_POSDataAccess calls, in the shapes it calls them; each runs its command on the server.
+' POSDataAccess calls, in the shapes it calls them; each runs its command on the server.
 Imports System.Data.SqlClient
 
 Public NotInheritable Class SqlHelper

@@ -8,9 +8,9 @@
 # The program writes and reads dates day first, as the tills' regional format does: en-GB here.
 set -euo pipefail
 root="$(cd "$(dirname "$0")/.." && pwd)"
-dotnet build "$root/002_QuaneTec/src/QuaneTec.vbproj" -v q -nologo >/dev/null
+dotnet build "$root/QuaneTec/src/QuaneTec.vbproj" -v q -nologo >/dev/null
 "$root/stubs/start-standins.sh"
-cd "$root/002_QuaneTec/src/bin/Debug"
+cd "$root/QuaneTec/src/bin/Debug"
 [ -f pos.txt ] || printf '1' > pos.txt
 [ -f "Setup mass.txt" ] || printf '1' > "Setup mass.txt"
 [ -f Tos.txt ] || printf 'till' > Tos.txt
