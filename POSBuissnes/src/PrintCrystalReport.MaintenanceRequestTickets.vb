@@ -257,64 +257,64 @@ Partial Public Class PrintCrystalReport
                         dtOrdersByPrinterName = POSDataAccess.PrintCrystalReportDataAcces.Get_ItemOfHoldOrderByPrinterName(dtAllPrinterInstallOnComputer.Rows(CountPrinterName)("PrinterNameTex"), HoldNumber)
                         If dtOrdersByPrinterName.Rows.Count > 0 Then
                             Dim PrintTwice As Integer = 0
-                            Dim dodod As CrystalDecisions.CrystalReports.Engine.ReportDocument
-                            Dim daReportCashieringdodod As New HoldCrystalReports
-                            Dim daReportCashieringArabicdodod As New HoldCrystalReportsArabic
-                            Dim daReportCashieringWithCustomerNamedodod As New HoldCrystalReportsWithCustomerName
+                            Dim docForPrinter As CrystalDecisions.CrystalReports.Engine.ReportDocument
+                            Dim daReportCashieringForPrinter As New HoldCrystalReports
+                            Dim daReportCashieringArabicForPrinter As New HoldCrystalReportsArabic
+                            Dim daReportCashieringWithCustomerNameForPrinter As New HoldCrystalReportsWithCustomerName
                             ' nR_ID = -1 selects the plain English or Arabic layout, and any other
                             ' value selects the customer-name layout.
                             If nR_ID = -1 Then
 
                                 If PrintHoldLanguage = 1 Then
 
-                                    daReportCashieringdodod.SetDataSource(dtOrdersByPrinterName)
-                                    dodod = daReportCashieringdodod
+                                    daReportCashieringForPrinter.SetDataSource(dtOrdersByPrinterName)
+                                    docForPrinter = daReportCashieringForPrinter
 
 
-                                    dodod.DataDefinition.FormulaFields.Item("lblThash").Text = "'" & ChangeReports("lblThash") & "'"
-                                    dodod.DataDefinition.FormulaFields.Item("lblRequestTime").Text = "'" & ChangeReports("lblRequestTime") & "'"
-                                    dodod.DataDefinition.FormulaFields.Item("lblDescr").Text = "'" & ChangeReports("lblDescr") & "'"
-                                    dodod.DataDefinition.FormulaFields.Item("lblQty").Text = "'" & ChangeReports("lblQty") & "'"
-                                    dodod.DataDefinition.FormulaFields.Item("lblallcopyrightsreserved").Text = "'" & ChangeReports("lblallcopyrightsreserved") & "'"
+                                    docForPrinter.DataDefinition.FormulaFields.Item("lblThash").Text = "'" & ChangeReports("lblThash") & "'"
+                                    docForPrinter.DataDefinition.FormulaFields.Item("lblRequestTime").Text = "'" & ChangeReports("lblRequestTime") & "'"
+                                    docForPrinter.DataDefinition.FormulaFields.Item("lblDescr").Text = "'" & ChangeReports("lblDescr") & "'"
+                                    docForPrinter.DataDefinition.FormulaFields.Item("lblQty").Text = "'" & ChangeReports("lblQty") & "'"
+                                    docForPrinter.DataDefinition.FormulaFields.Item("lblallcopyrightsreserved").Text = "'" & ChangeReports("lblallcopyrightsreserved") & "'"
                                 Else
-                                    daReportCashieringArabicdodod.SetDataSource(dtOrdersByPrinterName)
-                                    dodod = daReportCashieringArabicdodod
+                                    daReportCashieringArabicForPrinter.SetDataSource(dtOrdersByPrinterName)
+                                    docForPrinter = daReportCashieringArabicForPrinter
                                 End If
 
                             Else
-                                daReportCashieringWithCustomerNamedodod.SetDataSource(dtOrdersByPrinterName)
-                                dodod = daReportCashieringWithCustomerNamedodod
+                                daReportCashieringWithCustomerNameForPrinter.SetDataSource(dtOrdersByPrinterName)
+                                docForPrinter = daReportCashieringWithCustomerNameForPrinter
 
-                                dodod.DataDefinition.FormulaFields.Item("lblRequestTime").Text = "'" & ChangeReports("lblRequestTime") & "'"
-                                dodod.DataDefinition.FormulaFields.Item("lblDescr").Text = "'" & ChangeReports("lblDescr") & "'"
-                                dodod.DataDefinition.FormulaFields.Item("lblQty").Text = "'" & ChangeReports("lblQty") & "'"
-                                dodod.DataDefinition.FormulaFields.Item("lblallcopyrightsreserved").Text = "'" & ChangeReports("lblallcopyrightsreserved") & "'"
+                                docForPrinter.DataDefinition.FormulaFields.Item("lblRequestTime").Text = "'" & ChangeReports("lblRequestTime") & "'"
+                                docForPrinter.DataDefinition.FormulaFields.Item("lblDescr").Text = "'" & ChangeReports("lblDescr") & "'"
+                                docForPrinter.DataDefinition.FormulaFields.Item("lblQty").Text = "'" & ChangeReports("lblQty") & "'"
+                                docForPrinter.DataDefinition.FormulaFields.Item("lblallcopyrightsreserved").Text = "'" & ChangeReports("lblallcopyrightsreserved") & "'"
                             End If
 
                             If PrintHoldLanguage = 1 Then
 
-                                dodod.SetParameterValue("StatusOfHold", ChangeReports("ParamStatusOfHold"))
-                                dodod.SetParameterValue("Cancel", " ")
+                                docForPrinter.SetParameterValue("StatusOfHold", ChangeReports("ParamStatusOfHold"))
+                                docForPrinter.SetParameterValue("Cancel", " ")
                             Else
-                                dodod.SetParameterValue("StatusOfHold", " جديد ")
-                                dodod.SetParameterValue("Cancel", " ")
+                                docForPrinter.SetParameterValue("StatusOfHold", " جديد ")
+                                docForPrinter.SetParameterValue("Cancel", " ")
                             End If
 
                             'No Restaurant 
                             If TypeOfSystemIsRestaurant = WithOutTimeCounter Then
-                                dodod.SetParameterValue("HoldNumber", Hold_Table_DataAcces.GetHoldName(HoldNumber))
-                                dodod.SetParameterValue("CustomerName", CustomerName)
-                                dodod.SetParameterValue("CaptionType", LetterInTheHoldBuissnes)
+                                docForPrinter.SetParameterValue("HoldNumber", Hold_Table_DataAcces.GetHoldName(HoldNumber))
+                                docForPrinter.SetParameterValue("CustomerName", CustomerName)
+                                docForPrinter.SetParameterValue("CaptionType", LetterInTheHoldBuissnes)
                             Else
-                                dodod.SetParameterValue("HoldNumber", Hold_Table_DataAcces.GetHoldName(_R_TableNumber))
-                                dodod.SetParameterValue("ShortNameOfTheNumbering", _R_ShortNameOfTheNumbering)
-                                dodod.SetParameterValue("CustomerName", _R_CustomerName)
-                                dodod.SetParameterValue("CaptionType", LetterInTheHoldBuissnes)
+                                docForPrinter.SetParameterValue("HoldNumber", Hold_Table_DataAcces.GetHoldName(_R_TableNumber))
+                                docForPrinter.SetParameterValue("ShortNameOfTheNumbering", _R_ShortNameOfTheNumbering)
+                                docForPrinter.SetParameterValue("CustomerName", _R_CustomerName)
+                                docForPrinter.SetParameterValue("CaptionType", LetterInTheHoldBuissnes)
                             End If
                             Try
                                 ' This ticket is aimed at the routed kitchen printer, not the hold
                                 ' printer.
-                                dodod.PrintOptions.PrinterName = dtAllPrinterInstallOnComputer.Rows(CountPrinterName)("PrinterNameTex")
+                                docForPrinter.PrintOptions.PrinterName = dtAllPrinterInstallOnComputer.Rows(CountPrinterName)("PrinterNameTex")
                             Catch ex As Exception
                                 Dim Found As Boolean = False
                                 Try
@@ -322,7 +322,7 @@ Partial Public Class PrintCrystalReport
                                     Dim search As New ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & PrinterNameTex & "%'")
                                     Dim mycol As ManagementObjectCollection = search.Get()
                                     For Each queryObj As ManagementObject In mycol
-                                        dodod.PrintOptions.PrinterName = queryObj("name")
+                                        docForPrinter.PrintOptions.PrinterName = queryObj("name")
                                         Found = True
                                     Next
 
@@ -335,7 +335,7 @@ Partial Public Class PrintCrystalReport
                                         Dim search As New ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & PrintInvoicePrinterNameWithOutTDS & "%'")
                                         Dim mycol As ManagementObjectCollection = search.Get()
                                         For Each queryObj As ManagementObject In mycol
-                                            dodod.PrintOptions.PrinterName = queryObj("name")
+                                            docForPrinter.PrintOptions.PrinterName = queryObj("name")
 
                                         Next
 
@@ -348,12 +348,12 @@ Partial Public Class PrintCrystalReport
                             ' Each per-printer report is closed and disposed before the next
                             ' printer is handled, so Crystal engine resources do not build up
                             ' across the loop.
-                            dodod.PrintToPrinter(1, True, 0, 0)
-                            dodod.Close()
-                            dodod.Dispose()
-                            daReportCashieringdodod.Dispose()
-                            daReportCashieringArabicdodod.Dispose()
-                            daReportCashieringWithCustomerNamedodod.Dispose()
+                            docForPrinter.PrintToPrinter(1, True, 0, 0)
+                            docForPrinter.Close()
+                            docForPrinter.Dispose()
+                            daReportCashieringForPrinter.Dispose()
+                            daReportCashieringArabicForPrinter.Dispose()
+                            daReportCashieringWithCustomerNameForPrinter.Dispose()
                             GC.Collect()
 
                             dtOrdersByPrinterName.Dispose()
@@ -455,70 +455,70 @@ Partial Public Class PrintCrystalReport
                         dtOrdersByPrinterName = POSDataAccess.PrintCrystalReportDataAcces.Get_ItemOfHoldOrderDeleteByPrinterName(dtAllPrinterInstallOnComputer.Rows(CountPrinterName)("PrinterNameTex"), HoldNumber, dtDeletedFromOrder)
                         If dtOrdersByPrinterName.Rows.Count > 0 Then
                             Dim PrintTwice As Integer = 0
-                            Dim dodod As New CrystalDecisions.CrystalReports.Engine.ReportDocument
-                            Dim daReportCashieringdodod As New HoldCrystalReports
-                            Dim daReportCashieringArabicdodod As New HoldCrystalReportsArabic
-                            Dim daReportCashieringWithCustomerNamedodod As New HoldCrystalReportsWithCustomerName
+                            Dim docForPrinter As New CrystalDecisions.CrystalReports.Engine.ReportDocument
+                            Dim daReportCashieringForPrinter As New HoldCrystalReports
+                            Dim daReportCashieringArabicForPrinter As New HoldCrystalReportsArabic
+                            Dim daReportCashieringWithCustomerNameForPrinter As New HoldCrystalReportsWithCustomerName
                             If nR_ID = -1 Then
 
                                 If PrintHoldLanguage = 1 Then
 
-                                    daReportCashieringdodod.SetDataSource(dtOrdersByPrinterName)
-                                    dodod = daReportCashieringdodod
+                                    daReportCashieringForPrinter.SetDataSource(dtOrdersByPrinterName)
+                                    docForPrinter = daReportCashieringForPrinter
 
 
-                                    dodod.DataDefinition.FormulaFields.Item("lblThash").Text = "'" & ChangeReports("lblThash") & "'"
-                                    dodod.DataDefinition.FormulaFields.Item("lblRequestTime").Text = "'" & ChangeReports("lblRequestTime") & "'"
-                                    dodod.DataDefinition.FormulaFields.Item("lblDescr").Text = "'" & ChangeReports("lblDescr") & "'"
-                                    dodod.DataDefinition.FormulaFields.Item("lblQty").Text = "'" & ChangeReports("lblQty") & "'"
-                                    dodod.DataDefinition.FormulaFields.Item("lblallcopyrightsreserved").Text = "'" & ChangeReports("lblallcopyrightsreserved") & "'"
+                                    docForPrinter.DataDefinition.FormulaFields.Item("lblThash").Text = "'" & ChangeReports("lblThash") & "'"
+                                    docForPrinter.DataDefinition.FormulaFields.Item("lblRequestTime").Text = "'" & ChangeReports("lblRequestTime") & "'"
+                                    docForPrinter.DataDefinition.FormulaFields.Item("lblDescr").Text = "'" & ChangeReports("lblDescr") & "'"
+                                    docForPrinter.DataDefinition.FormulaFields.Item("lblQty").Text = "'" & ChangeReports("lblQty") & "'"
+                                    docForPrinter.DataDefinition.FormulaFields.Item("lblallcopyrightsreserved").Text = "'" & ChangeReports("lblallcopyrightsreserved") & "'"
 
                                 Else
-                                    daReportCashieringArabicdodod.SetDataSource(dtOrdersByPrinterName)
-                                    dodod = daReportCashieringArabicdodod
+                                    daReportCashieringArabicForPrinter.SetDataSource(dtOrdersByPrinterName)
+                                    docForPrinter = daReportCashieringArabicForPrinter
                                 End If
 
                             Else
-                                daReportCashieringWithCustomerNamedodod.SetDataSource(dtOrdersByPrinterName)
-                                dodod = daReportCashieringWithCustomerNamedodod
+                                daReportCashieringWithCustomerNameForPrinter.SetDataSource(dtOrdersByPrinterName)
+                                docForPrinter = daReportCashieringWithCustomerNameForPrinter
 
-                                dodod.DataDefinition.FormulaFields.Item("lblRequestTime").Text = "'" & ChangeReports("lblRequestTime") & "'"
-                                dodod.DataDefinition.FormulaFields.Item("lblDescr").Text = "'" & ChangeReports("lblDescr") & "'"
-                                dodod.DataDefinition.FormulaFields.Item("lblQty").Text = "'" & ChangeReports("lblQty") & "'"
-                                dodod.DataDefinition.FormulaFields.Item("lblallcopyrightsreserved").Text = "'" & ChangeReports("lblallcopyrightsreserved") & "'"
+                                docForPrinter.DataDefinition.FormulaFields.Item("lblRequestTime").Text = "'" & ChangeReports("lblRequestTime") & "'"
+                                docForPrinter.DataDefinition.FormulaFields.Item("lblDescr").Text = "'" & ChangeReports("lblDescr") & "'"
+                                docForPrinter.DataDefinition.FormulaFields.Item("lblQty").Text = "'" & ChangeReports("lblQty") & "'"
+                                docForPrinter.DataDefinition.FormulaFields.Item("lblallcopyrightsreserved").Text = "'" & ChangeReports("lblallcopyrightsreserved") & "'"
 
                             End If
 
                             If PrintHoldLanguage = 1 Then
 
-                                dodod.SetParameterValue("StatusOfHold", ChangeReports("ParamStatusOfHoldDel"))
-                                dodod.SetParameterValue("Cancel", ChangeReports("ParamCancel"))
+                                docForPrinter.SetParameterValue("StatusOfHold", ChangeReports("ParamStatusOfHoldDel"))
+                                docForPrinter.SetParameterValue("Cancel", ChangeReports("ParamCancel"))
                             Else
-                                dodod.SetParameterValue("StatusOfHold", "*****__ حذف من الطلب__***** ")
-                                dodod.SetParameterValue("Cancel", "  الغاء الطلب  ")
+                                docForPrinter.SetParameterValue("StatusOfHold", "*****__ حذف من الطلب__***** ")
+                                docForPrinter.SetParameterValue("Cancel", "  الغاء الطلب  ")
                             End If
 
 
                             'No Restaurant 
                             If TypeOfSystemIsRestaurant = WithOutTimeCounter Then
-                                dodod.SetParameterValue("HoldNumber", Hold_Table_DataAcces.GetHoldName(HoldNumber))
-                                dodod.SetParameterValue("CustomerName", CustomerName)
-                                dodod.SetParameterValue("CaptionType", LetterInTheHoldBuissnes)
+                                docForPrinter.SetParameterValue("HoldNumber", Hold_Table_DataAcces.GetHoldName(HoldNumber))
+                                docForPrinter.SetParameterValue("CustomerName", CustomerName)
+                                docForPrinter.SetParameterValue("CaptionType", LetterInTheHoldBuissnes)
                             Else
-                                dodod.SetParameterValue("HoldNumber", Hold_Table_DataAcces.GetHoldName(_R_TableNumber))
-                                dodod.SetParameterValue("ShortNameOfTheNumbering", _R_ShortNameOfTheNumbering)
-                                dodod.SetParameterValue("CustomerName", _R_CustomerName)
-                                dodod.SetParameterValue("CaptionType", LetterInTheHoldBuissnes)
+                                docForPrinter.SetParameterValue("HoldNumber", Hold_Table_DataAcces.GetHoldName(_R_TableNumber))
+                                docForPrinter.SetParameterValue("ShortNameOfTheNumbering", _R_ShortNameOfTheNumbering)
+                                docForPrinter.SetParameterValue("CustomerName", _R_CustomerName)
+                                docForPrinter.SetParameterValue("CaptionType", LetterInTheHoldBuissnes)
                             End If
                             Try
-                                dodod.PrintOptions.PrinterName = dtAllPrinterInstallOnComputer.Rows(CountPrinterName)("PrinterNameTex")
+                                docForPrinter.PrintOptions.PrinterName = dtAllPrinterInstallOnComputer.Rows(CountPrinterName)("PrinterNameTex")
                             Catch ex As Exception
                                 Try
                                     Dim PrinterNameTex As String = dtAllPrinterInstallOnComputer.Rows(CountPrinterName)("PrinterNameTex")
                                     Dim search As New ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & PrinterNameTex & "%'")
                                     Dim mycol As ManagementObjectCollection = search.Get()
                                     For Each queryObj As ManagementObject In mycol
-                                        dodod.PrintOptions.PrinterName = queryObj("name")
+                                        docForPrinter.PrintOptions.PrinterName = queryObj("name")
                                     Next
 
                                 Catch exc As Exception
@@ -528,9 +528,9 @@ Partial Public Class PrintCrystalReport
 
                             End Try
 
-                            dodod.PrintToPrinter(1, True, 0, 0)
-                            dodod.Close()
-                            dodod.Dispose()
+                            docForPrinter.PrintToPrinter(1, True, 0, 0)
+                            docForPrinter.Close()
+                            docForPrinter.Dispose()
                             GC.Collect()
 
 
@@ -631,51 +631,51 @@ Partial Public Class PrintCrystalReport
                         dtOrdersByPrinterName = POSDataAccess.PrintCrystalReportDataAcces.Get_ItemOfHoldOrderAddByPrinterName(dtAllPrinterInstallOnComputer.Rows(CountPrinterName)("PrinterNameTex"), HoldNumber, dtAdded)
                         If dtOrdersByPrinterName.Rows.Count > 0 Then
                             Dim PrintTwice As Integer = 0
-                            Dim dodod As New CrystalDecisions.CrystalReports.Engine.ReportDocument
-                            Dim daReportCashieringdodod As New HoldCrystalReports
-                            Dim daReportCashieringArabicdodod As New HoldCrystalReportsArabic
-                            Dim daReportCashieringWithCustomerNamedodod As New HoldCrystalReportsWithCustomerName
+                            Dim docForPrinter As New CrystalDecisions.CrystalReports.Engine.ReportDocument
+                            Dim daReportCashieringForPrinter As New HoldCrystalReports
+                            Dim daReportCashieringArabicForPrinter As New HoldCrystalReportsArabic
+                            Dim daReportCashieringWithCustomerNameForPrinter As New HoldCrystalReportsWithCustomerName
                             If nR_ID = -1 Then
 
                                 If PrintHoldLanguage = 1 Then
 
-                                    daReportCashieringdodod.SetDataSource(dtOrdersByPrinterName)
-                                    dodod = daReportCashieringdodod
+                                    daReportCashieringForPrinter.SetDataSource(dtOrdersByPrinterName)
+                                    docForPrinter = daReportCashieringForPrinter
 
 
-                                    dodod.DataDefinition.FormulaFields.Item("lblThash").Text = "'" & ChangeReports("lblThash") & "'"
-                                    dodod.DataDefinition.FormulaFields.Item("lblRequestTime").Text = "'" & ChangeReports("lblRequestTime") & "'"
-                                    dodod.DataDefinition.FormulaFields.Item("lblDescr").Text = "'" & ChangeReports("lblDescr") & "'"
-                                    dodod.DataDefinition.FormulaFields.Item("lblQty").Text = "'" & ChangeReports("lblQty") & "'"
-                                    dodod.DataDefinition.FormulaFields.Item("lblallcopyrightsreserved").Text = "'" & ChangeReports("lblallcopyrightsreserved") & "'"
+                                    docForPrinter.DataDefinition.FormulaFields.Item("lblThash").Text = "'" & ChangeReports("lblThash") & "'"
+                                    docForPrinter.DataDefinition.FormulaFields.Item("lblRequestTime").Text = "'" & ChangeReports("lblRequestTime") & "'"
+                                    docForPrinter.DataDefinition.FormulaFields.Item("lblDescr").Text = "'" & ChangeReports("lblDescr") & "'"
+                                    docForPrinter.DataDefinition.FormulaFields.Item("lblQty").Text = "'" & ChangeReports("lblQty") & "'"
+                                    docForPrinter.DataDefinition.FormulaFields.Item("lblallcopyrightsreserved").Text = "'" & ChangeReports("lblallcopyrightsreserved") & "'"
                                 Else
-                                    daReportCashieringArabicdodod.SetDataSource(dtOrdersByPrinterName)
-                                    dodod = daReportCashieringArabicdodod
+                                    daReportCashieringArabicForPrinter.SetDataSource(dtOrdersByPrinterName)
+                                    docForPrinter = daReportCashieringArabicForPrinter
                                 End If
 
                             Else
-                                daReportCashieringWithCustomerNamedodod.SetDataSource(dtOrdersByPrinterName)
-                                dodod = daReportCashieringWithCustomerNamedodod
+                                daReportCashieringWithCustomerNameForPrinter.SetDataSource(dtOrdersByPrinterName)
+                                docForPrinter = daReportCashieringWithCustomerNameForPrinter
 
-                                dodod.DataDefinition.FormulaFields.Item("lblRequestTime").Text = "'" & ChangeReports("lblRequestTime") & "'"
-                                dodod.DataDefinition.FormulaFields.Item("lblDescr").Text = "'" & ChangeReports("lblDescr") & "'"
-                                dodod.DataDefinition.FormulaFields.Item("lblQty").Text = "'" & ChangeReports("lblQty") & "'"
-                                dodod.DataDefinition.FormulaFields.Item("lblallcopyrightsreserved").Text = "'" & ChangeReports("lblallcopyrightsreserved") & "'"
+                                docForPrinter.DataDefinition.FormulaFields.Item("lblRequestTime").Text = "'" & ChangeReports("lblRequestTime") & "'"
+                                docForPrinter.DataDefinition.FormulaFields.Item("lblDescr").Text = "'" & ChangeReports("lblDescr") & "'"
+                                docForPrinter.DataDefinition.FormulaFields.Item("lblQty").Text = "'" & ChangeReports("lblQty") & "'"
+                                docForPrinter.DataDefinition.FormulaFields.Item("lblallcopyrightsreserved").Text = "'" & ChangeReports("lblallcopyrightsreserved") & "'"
 
                             End If
 
                             If PrintHoldLanguage = 1 Then
 
-                                dodod.SetParameterValue("StatusOfHold", ChangeReports("ParamStatusOfHoldAdd"))
-                                dodod.SetParameterValue("Cancel", " ")
+                                docForPrinter.SetParameterValue("StatusOfHold", ChangeReports("ParamStatusOfHoldAdd"))
+                                docForPrinter.SetParameterValue("Cancel", " ")
                             Else
-                                dodod.SetParameterValue("StatusOfHold", "&&& اضافة الى الطلب &&&")
-                                dodod.SetParameterValue("Cancel", " ")
+                                docForPrinter.SetParameterValue("StatusOfHold", "&&& اضافة الى الطلب &&&")
+                                docForPrinter.SetParameterValue("Cancel", " ")
                             End If
                             Try
                                 ' The per-printer assignment further down replaces this one, so
                                 ' the ticket ends up on the routed kitchen printer.
-                                dodod.PrintOptions.PrinterName = PrintHoldPrinterName
+                                docForPrinter.PrintOptions.PrinterName = PrintHoldPrinterName
                             Catch ex As Exception
                                 Try
                                     Dim search As New ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & PrintHoldPrinterName & "%'")
@@ -691,25 +691,25 @@ Partial Public Class PrintCrystalReport
 
                             'No Restaurant 
                             If TypeOfSystemIsRestaurant = WithOutTimeCounter Then
-                                dodod.SetParameterValue("HoldNumber", Hold_Table_DataAcces.GetHoldName(HoldNumber))
-                                dodod.SetParameterValue("CustomerName", CustomerName)
-                                dodod.SetParameterValue("CaptionType", LetterInTheHoldBuissnes)
+                                docForPrinter.SetParameterValue("HoldNumber", Hold_Table_DataAcces.GetHoldName(HoldNumber))
+                                docForPrinter.SetParameterValue("CustomerName", CustomerName)
+                                docForPrinter.SetParameterValue("CaptionType", LetterInTheHoldBuissnes)
                             Else
-                                dodod.SetParameterValue("HoldNumber", Hold_Table_DataAcces.GetHoldName(_R_TableNumber))
-                                dodod.SetParameterValue("ShortNameOfTheNumbering", _R_ShortNameOfTheNumbering)
-                                dodod.SetParameterValue("CustomerName", _R_CustomerName)
-                                dodod.SetParameterValue("CaptionType", LetterInTheHoldBuissnes)
+                                docForPrinter.SetParameterValue("HoldNumber", Hold_Table_DataAcces.GetHoldName(_R_TableNumber))
+                                docForPrinter.SetParameterValue("ShortNameOfTheNumbering", _R_ShortNameOfTheNumbering)
+                                docForPrinter.SetParameterValue("CustomerName", _R_CustomerName)
+                                docForPrinter.SetParameterValue("CaptionType", LetterInTheHoldBuissnes)
 
                             End If
                             Try
-                                dodod.PrintOptions.PrinterName = dtAllPrinterInstallOnComputer.Rows(CountPrinterName)("PrinterNameTex")
+                                docForPrinter.PrintOptions.PrinterName = dtAllPrinterInstallOnComputer.Rows(CountPrinterName)("PrinterNameTex")
                             Catch ex As Exception
                                 Try
                                     Dim PrinterNameTex As String = dtAllPrinterInstallOnComputer.Rows(CountPrinterName)("PrinterNameTex")
                                     Dim search As New ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & PrinterNameTex & "%'")
                                     Dim mycol As ManagementObjectCollection = search.Get()
                                     For Each queryObj As ManagementObject In mycol
-                                        dodod.PrintOptions.PrinterName = queryObj("name")
+                                        docForPrinter.PrintOptions.PrinterName = queryObj("name")
                                     Next
 
                                 Catch exc As Exception
@@ -718,9 +718,9 @@ Partial Public Class PrintCrystalReport
 
 
                             End Try
-                            dodod.PrintToPrinter(1, True, 0, 0)
-                            dodod.Close()
-                            dodod.Dispose()
+                            docForPrinter.PrintToPrinter(1, True, 0, 0)
+                            docForPrinter.Close()
+                            docForPrinter.Dispose()
                             GC.Collect()
 
 
