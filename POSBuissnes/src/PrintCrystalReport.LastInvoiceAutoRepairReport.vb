@@ -98,9 +98,9 @@ Partial Public Class PrintCrystalReport
                                 Else
                                     Ordernumber = PrintCrystalReportDataAcces.Get_CurrentOrderNumber(StartTime, r_CompID, r_BranchID)
 
-                                    Dim ss4 As String() = programsettings.GetAllSettings(POSDataAccess.SharedModule.PointNumber, r_CompID, r_BranchID)
+                                    Dim pointSettings As String() = programsettings.GetAllSettings(POSDataAccess.SharedModule.PointNumber, r_CompID, r_BranchID)
 
-                                    If Ordernumber > CInt(ss4(199)) And CInt(ss4(199)) <> 0 Then
+                                    If Ordernumber > CInt(pointSettings(199)) And CInt(pointSettings(199)) <> 0 Then
 
                                     End If
 
@@ -288,9 +288,9 @@ Partial Public Class PrintCrystalReport
                                     Else
                                         Ordernumber = PrintCrystalReportDataAcces.Get_CurrentOrderNumber(StartTime, r_CompID, r_BranchID)
 
-                                        Dim ss4 As String() = programsettings.GetAllSettings(POSDataAccess.SharedModule.PointNumber, r_CompID, r_BranchID)
+                                        Dim pointSettings As String() = programsettings.GetAllSettings(POSDataAccess.SharedModule.PointNumber, r_CompID, r_BranchID)
 
-                                        If Ordernumber > CInt(ss4(199)) And CInt(ss4(199)) <> 0 Then
+                                        If Ordernumber > CInt(pointSettings(199)) And CInt(pointSettings(199)) <> 0 Then
 
                                         End If
 
@@ -443,9 +443,9 @@ Partial Public Class PrintCrystalReport
                                 Else
                                     Ordernumber = PrintCrystalReportDataAcces.Get_CurrentOrderNumber(StartTime, r_CompID, r_BranchID)
 
-                                    Dim ss4 As String() = programsettings.GetAllSettings(POSDataAccess.SharedModule.PointNumber, r_CompID, r_BranchID)
+                                    Dim pointSettings As String() = programsettings.GetAllSettings(POSDataAccess.SharedModule.PointNumber, r_CompID, r_BranchID)
 
-                                    If Ordernumber > CInt(ss4(199)) And CInt(ss4(199)) <> 0 Then
+                                    If Ordernumber > CInt(pointSettings(199)) And CInt(pointSettings(199)) <> 0 Then
 
                                     End If
 
@@ -595,9 +595,9 @@ Partial Public Class PrintCrystalReport
                                     Else
                                         Ordernumber = PrintCrystalReportDataAcces.Get_CurrentOrderNumber(StartTime, r_CompID, r_BranchID)
 
-                                        Dim ss4 As String() = programsettings.GetAllSettings(POSDataAccess.SharedModule.PointNumber, r_CompID, r_BranchID)
+                                        Dim pointSettings As String() = programsettings.GetAllSettings(POSDataAccess.SharedModule.PointNumber, r_CompID, r_BranchID)
 
-                                        If Ordernumber > CInt(ss4(199)) And CInt(ss4(199)) <> 0 Then
+                                        If Ordernumber > CInt(pointSettings(199)) And CInt(pointSettings(199)) <> 0 Then
 
                                         End If
 
@@ -756,9 +756,9 @@ Partial Public Class PrintCrystalReport
                 Else
                     Ordernumber = PrintCrystalReportDataAcces.Get_CurrentOrderNumber(StartTime, r_CompID, r_BranchID)
 
-                    Dim ss4 As String() = programsettings.GetAllSettings(POSDataAccess.SharedModule.PointNumber, r_CompID, r_BranchID)
+                    Dim pointSettings As String() = programsettings.GetAllSettings(POSDataAccess.SharedModule.PointNumber, r_CompID, r_BranchID)
 
-                    If Ordernumber > CInt(ss4(199)) And CInt(ss4(199)) <> 0 Then
+                    If Ordernumber > CInt(pointSettings(199)) And CInt(pointSettings(199)) <> 0 Then
 
                     End If
 
