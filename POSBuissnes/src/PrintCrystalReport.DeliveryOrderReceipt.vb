@@ -258,11 +258,11 @@ Partial Public Class PrintCrystalReport
                     ' LIKE pattern of the WQL query. A Nothing name becomes an empty pattern,
                     ' which matches every printer.
                     Dim printerFilter As String = If(PrintOrderWithOutTDSPrinterName, "").Replace("\", "\\").Replace("'", "\'")
-                    Dim pp As New System.Management.ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & printerFilter & "%'")
-                    Dim ProductCollection As System.Management.ManagementObjectCollection = pp.Get()
+                    Dim printerSearcher As New System.Management.ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & printerFilter & "%'")
+                    Dim printerCollection As System.Management.ManagementObjectCollection = printerSearcher.Get()
                     ' If several printers match, the last one returned by WMI is kept.
-                    For Each product As System.Management.ManagementObject In ProductCollection
-                        Report.PrintOptions.PrinterName = product("name")
+                    For Each printer As System.Management.ManagementObject In printerCollection
+                        Report.PrintOptions.PrinterName = printer("name")
                     Next
                 Catch ex3 As Exception
 
@@ -279,11 +279,11 @@ Partial Public Class PrintCrystalReport
                 If dtDtiver.Rows.Count > 0 Then
                     Report.SetParameterValue("DeliveryValue", dtDtiver.Rows(0).Item("DeliveryValue"))
                     Report.SetParameterValue("TaxPerInGeneral", dtDtiver.Rows(0).Item("DeliveryTax"))
-                    Dim iii As Integer = 0
+                    Dim copyIndex As Integer = 0
                     ' PrintCount copies are printed here, plus one more after the If. For example,
                     ' a PrintCount of 2 gives three copies, and a customer with no region row
                     ' still gets one copy without DeliveryValue or TaxPerInGeneral being set.
-                    For iii = 0 To dtDtiver.Rows(0).Item("PrintCount") - 1
+                    For copyIndex = 0 To dtDtiver.Rows(0).Item("PrintCount") - 1
                         Report.PrintToPrinter(1, True, 0, 0)
                     Next
                 End If
