@@ -279,8 +279,8 @@ Partial Public Class PrintCrystalReport
                                     End If
                                     If CInt(outSettingss(0)) = 1 Then
 
-                                        Dim iii As Integer
-                                        For iii = 0 To NumberOfPtintDeliveryInvoice - 1
+                                        Dim copyIndex As Integer
+                                        For copyIndex = 0 To NumberOfPtintDeliveryInvoice - 1
                                             Report.PrintToPrinter(1, True, 0, 0)
                                         Next
 
@@ -598,10 +598,10 @@ Partial Public Class PrintCrystalReport
 
                                     If tblInoice.Rows(0).Item("Order_Type_No") = OrderType.Delivery Then
 
-                                        Dim iii As Integer
+                                        Dim copyIndex As Integer
                                         ' Here delivery copies go out as separate one-copy jobs. A
                                         ' count of 0 or less prints nothing.
-                                        For iii = 1 To NumberOfPtintDeliveryInvoice Step 1
+                                        For copyIndex = 1 To NumberOfPtintDeliveryInvoice Step 1
                                             Report.PrintToPrinter(1, True, 0, 0)
                                         Next
                                     Else
