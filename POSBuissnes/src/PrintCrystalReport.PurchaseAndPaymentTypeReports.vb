@@ -20,14 +20,14 @@ Partial Public Class PrintCrystalReport
         dt2 = DT
 
         Dim Report As New ReportDocument
-        Dim x As New PurchasesCrystal
-        Dim XA As New PurchasesCrystalArabic
+        Dim englishReport As New PurchasesCrystal
+        Dim arabicReport As New PurchasesCrystalArabic
 
         ' A value of 1 selects the English template, whose labels are filled from ChangeReports.
         ' Any other value uses the Arabic template with its own built-in labels.
         If LanguageOfReportInSalesReportPage = 1 Then
-            x.SetDataSource(DT)
-            Report = x
+            englishReport.SetDataSource(DT)
+            Report = englishReport
             ' The surrounding single quotes make each label a Crystal formula string literal.
             Report.DataDefinition.FormulaFields("lblTransType").Text = "'" & ChangeReports("lblTransType") & "'"
             Report.DataDefinition.FormulaFields("lblVoucerNo").Text = "'" & ChangeReports("lblVoucerNo") & "'"
@@ -50,8 +50,8 @@ Partial Public Class PrintCrystalReport
             Report.DataDefinition.FormulaFields("lblNet").Text = "'" & ChangeReports("lblNet") & "'"
             Report.DataDefinition.FormulaFields("lblallcopyrightsreserved").Text = "'" & ChangeReports("lblallcopyrightsreserved") & "'"
         Else
-            XA.SetDataSource(DT)
-            Report = XA
+            arabicReport.SetDataSource(DT)
+            Report = arabicReport
         End If
         Return Report
 
@@ -76,12 +76,12 @@ Partial Public Class PrintCrystalReport
 
         Dim CashReturnValue, VisaRetuenValue, MasterReturnValue, CAshier_ALLValue As Double
         Dim Report As New ReportDocument
-        Dim x As New TotalSalesByPaymentsType
-        Dim XA As New TotalSalesByPaymentsTypeArabic
+        Dim englishReport As New TotalSalesByPaymentsType
+        Dim arabicReport As New TotalSalesByPaymentsTypeArabic
 
         If LanguageOfReportInSalesReportPage = 1 Then
-            x.SetDataSource(DT)
-            Report = x
+            englishReport.SetDataSource(DT)
+            Report = englishReport
             Report.DataDefinition.FormulaFields("lblBeginValue").Text = "'" & ChangeReports("lblBeginValue") & "'"
             Report.DataDefinition.FormulaFields("lblTotalPayments").Text = "'" & ChangeReports("lblTotalPayments") & "'"
             Report.DataDefinition.FormulaFields("lblTotalReturnValue").Text = "'" & ChangeReports("lblTotalReturnValue") & "'" '' ' Value of Return
@@ -106,14 +106,14 @@ Partial Public Class PrintCrystalReport
             Report.DataDefinition.FormulaFields("lblTotalReturnVisa").Text = "'" & ChangeReports("lblTotalReturnVisa") & "'"
             Report.DataDefinition.FormulaFields("lblTotalReturnMaster").Text = "'" & ChangeReports("lblTotalReturnMaster") & "'"
             Dim DT5 As New DataTable
-            Report = x
+            Report = englishReport
             DT5 = SalesReportMakerDataAcces.DiscountTotalSales(StartDate, EndDate, BranchNo)
             ' Only the English template gets the discount subreport data. The Arabic branch never
             ' fills Subreports(0).
             Report.Subreports(0).SetDataSource(DT5) 'Discount Total Sales In Sales Report
         Else
-            XA.SetDataSource(DT)
-            Report = XA
+            arabicReport.SetDataSource(DT)
+            Report = arabicReport
         End If
 
         ' These parameters are set after the template is chosen, so every parameter name must
