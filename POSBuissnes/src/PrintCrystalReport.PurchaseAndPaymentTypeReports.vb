@@ -16,8 +16,6 @@ Partial Public Class PrintCrystalReport
     ''' </summary>
     Public Shared Function FillTheCrystal_PurchaseRpt(DT As DataTable)
 
-        Dim dt2 As New DataTable
-        dt2 = DT
 
         Dim Report As New ReportDocument
         Dim englishReport As New PurchasesCrystal
