@@ -13,43 +13,43 @@ Partial Public Class PrintCrystalReport
 
         dt = SalesReportMaker.SP_Select_InvoicesItems(SalePriceType, CasherID, PointNumber, FromDate,
                                                       ToDate, StarTime, EndTime, CompanyIncludeTax, BranchNo)
-        Dim x As New ReportDocument
-        Dim r As New ComprehensiveReportEn
-        Dim r1 As New ComprehensiveReportar
+        Dim report As New ReportDocument
+        Dim englishReport As New ComprehensiveReportEn
+        Dim arabicReport As New ComprehensiveReportar
         If LanguageOfReportInSalesReportPage = 1 Then
-            r.SetDataSource(dt)
+            englishReport.SetDataSource(dt)
             ' A time of ":" is treated as no time, leaving only the date; any other time is
             ' appended after a space.
-            r.DataDefinition.FormulaFields("FromDate").Text = "'" & FromDate & IIf(StarTime = ":", "", " " & StarTime) & "'"
-            r.DataDefinition.FormulaFields("ToDate").Text = "'" & ToDate & IIf(EndTime = ":", "", " " & EndTime) & "'"
-            x = r
+            englishReport.DataDefinition.FormulaFields("FromDate").Text = "'" & FromDate & IIf(StarTime = ":", "", " " & StarTime) & "'"
+            englishReport.DataDefinition.FormulaFields("ToDate").Text = "'" & ToDate & IIf(EndTime = ":", "", " " & EndTime) & "'"
+            report = englishReport
             ' Each label is wrapped in single quotes so Crystal reads it as a string literal. Only
             ' language 1 gets its labels from ChangeReports; the other report keeps the labels it
             ' was designed with.
-            x.DataDefinition.FormulaFields("lblDetailedmaterialssalesreports").Text = "'" & ChangeReports("lblDetailedmaterialssalesreports") & "'"
-            x.DataDefinition.FormulaFields("lblFromDate").Text = "'" & ChangeReports("lblFromDate") & "'"
-            x.DataDefinition.FormulaFields("lblToDate").Text = "'" & ChangeReports("lblToDate") & "'"
+            report.DataDefinition.FormulaFields("lblDetailedmaterialssalesreports").Text = "'" & ChangeReports("lblDetailedmaterialssalesreports") & "'"
+            report.DataDefinition.FormulaFields("lblFromDate").Text = "'" & ChangeReports("lblFromDate") & "'"
+            report.DataDefinition.FormulaFields("lblToDate").Text = "'" & ChangeReports("lblToDate") & "'"
 
-            x.DataDefinition.FormulaFields("lblDescr").Text = "'" & ChangeReports("lblDescr") & "'"
-            x.DataDefinition.FormulaFields("lblQty").Text = "'" & ChangeReports("lblQty") & "'"
-            x.DataDefinition.FormulaFields("lblSoldQty").Text = "'" & ChangeReports("lblSoldQty") & "'"
-            x.DataDefinition.FormulaFields("lblCurrentQty").Text = "'" & ChangeReports("lblCurrentQty") & "'"
-            x.DataDefinition.FormulaFields("lblAvrCost").Text = "'" & ChangeReports("lblAvrCost") & "'"
-            x.DataDefinition.FormulaFields("lblTotalCost").Text = "'" & ChangeReports("lblTotalCost") & "'"
-            x.DataDefinition.FormulaFields("lblTotalprofits").Text = "'" & ChangeReports("lblTotalprofits") & "'"
-            x.DataDefinition.FormulaFields("lblTotalSales").Text = "'" & ChangeReports("lblTotalSales") & "'"
-            x.DataDefinition.FormulaFields("lblNet").Text = "'" & ChangeReports("lblNet") & "'"
+            report.DataDefinition.FormulaFields("lblDescr").Text = "'" & ChangeReports("lblDescr") & "'"
+            report.DataDefinition.FormulaFields("lblQty").Text = "'" & ChangeReports("lblQty") & "'"
+            report.DataDefinition.FormulaFields("lblSoldQty").Text = "'" & ChangeReports("lblSoldQty") & "'"
+            report.DataDefinition.FormulaFields("lblCurrentQty").Text = "'" & ChangeReports("lblCurrentQty") & "'"
+            report.DataDefinition.FormulaFields("lblAvrCost").Text = "'" & ChangeReports("lblAvrCost") & "'"
+            report.DataDefinition.FormulaFields("lblTotalCost").Text = "'" & ChangeReports("lblTotalCost") & "'"
+            report.DataDefinition.FormulaFields("lblTotalprofits").Text = "'" & ChangeReports("lblTotalprofits") & "'"
+            report.DataDefinition.FormulaFields("lblTotalSales").Text = "'" & ChangeReports("lblTotalSales") & "'"
+            report.DataDefinition.FormulaFields("lblNet").Text = "'" & ChangeReports("lblNet") & "'"
         Else
-            r1.SetDataSource(dt)
-            r1.DataDefinition.FormulaFields("FromDate").Text = "'" & FromDate & IIf(StarTime = ":", "", " " & StarTime) & "'"
-            r1.DataDefinition.FormulaFields("ToDate").Text = "'" & ToDate & IIf(EndTime = ":", "", " " & EndTime) & "'"
-            x = r1
+            arabicReport.SetDataSource(dt)
+            arabicReport.DataDefinition.FormulaFields("FromDate").Text = "'" & FromDate & IIf(StarTime = ":", "", " " & StarTime) & "'"
+            arabicReport.DataDefinition.FormulaFields("ToDate").Text = "'" & ToDate & IIf(EndTime = ":", "", " " & EndTime) & "'"
+            report = arabicReport
         End If
 
         ' Only if assigning the configured name directly fails does the code fall back to
         ' searching installed printers by name.
         Try
-            x.PrintOptions.PrinterName = PrinterNameOfReportInSalesReportPage
+            report.PrintOptions.PrinterName = PrinterNameOfReportInSalesReportPage
         Catch ex As Exception
             Try
                 ' The configured name is escaped for a WQL string: each backslash is doubled and
@@ -61,7 +61,7 @@ Partial Public Class PrintCrystalReport
                 ' Every match overwrites the previous one, so the last printer WMI returns is
                 ' used. With no match, the report keeps its default printer.
                 For Each mo As Management.ManagementObject In moC
-                    x.PrintOptions.PrinterName = mo("name")
+                    report.PrintOptions.PrinterName = mo("name")
                 Next
                 Exit Try
             Catch ex2 As Exception
@@ -69,7 +69,7 @@ Partial Public Class PrintCrystalReport
             End Try
         End Try
 
-        Return x
+        Return report
     End Function
     ''' <summary>
     ''' Builds the salesperson report. Both language values bind the same SalesManAll report.
@@ -79,28 +79,28 @@ Partial Public Class PrintCrystalReport
         Dim dt As New DataTable
 
         dt = SalesReportMaker.dtAllMasterInvoicesSalesManReport(StartDate, EndDate, StarTime, EndTime, Order_Type, WaterID, SortType)
-        Dim x As New ReportDocument
+        Dim report As New ReportDocument
         Dim r As New SalesManAll
 
         If LanguageOfReportInSalesReportPage = 1 Then
 
             r.SetDataSource(dt)
-            x = r
+            report = r
 
         Else
 
             r.SetDataSource(dt)
-            x = r
+            report = r
         End If
 
         Try
-            x.PrintOptions.PrinterName = PrinterNameOfReportInSalesReportPage
+            report.PrintOptions.PrinterName = PrinterNameOfReportInSalesReportPage
         Catch ex As Exception
             Try
                 Dim moS = New Management.ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & Replace(Replace(PrinterNameOfReportInSalesReportPage, "\", "\\"), "'", "\'") & "%'")
                 Dim moC = moS.Get
                 For Each mo As Management.ManagementObject In moC
-                    x.PrintOptions.PrinterName = mo("name")
+                    report.PrintOptions.PrinterName = mo("name")
                 Next
                 Exit Try
             Catch ex2 As Exception
@@ -108,7 +108,7 @@ Partial Public Class PrintCrystalReport
             End Try
         End Try
 
-        Return x
+        Return report
     End Function
     ''' <summary>
     ''' Builds the serial-number movement report from the whole DataSet returned for the serial and
@@ -119,27 +119,27 @@ Partial Public Class PrintCrystalReport
         Dim dt As New DataSet
 
         dt = POSDataAccess.SerialDataAccess.SelectSalesReportSerial(SreialID, Prodact)
-        Dim x As New ReportDocument
+        Dim report As New ReportDocument
 
         Dim r As New MoveSerial
 
         If LanguageOfReportInSalesReportPage = 1 Then
             r.SetDataSource(dt)
-            x = r
+            report = r
         Else
             r.SetDataSource(dt)
-            x = r
+            report = r
 
         End If
 
         Try
-            x.PrintOptions.PrinterName = PrinterNameOfReportInSalesReportPage
+            report.PrintOptions.PrinterName = PrinterNameOfReportInSalesReportPage
         Catch ex As Exception
             Try
                 Dim moS = New Management.ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & Replace(Replace(PrinterNameOfReportInSalesReportPage, "\", "\\"), "'", "\'") & "%'")
                 Dim moC = moS.Get
                 For Each mo As Management.ManagementObject In moC
-                    x.PrintOptions.PrinterName = mo("name")
+                    report.PrintOptions.PrinterName = mo("name")
                 Next
                 Exit Try
             Catch ex2 As Exception
@@ -147,7 +147,7 @@ Partial Public Class PrintCrystalReport
             End Try
         End Try
 
-        Return x
+        Return report
     End Function
 
     ''' <summary>
@@ -159,7 +159,7 @@ Partial Public Class PrintCrystalReport
         Dim dt As New DataSet
 
         dt = Product.QtyInStore(subCat, Main, MasterStore)
-        Dim x As New ReportDocument
+        Dim report As New ReportDocument
 
         Dim con As New SqlConnection(ConStr)
         Dim cmd As New SqlCommand()
@@ -172,13 +172,13 @@ Partial Public Class PrintCrystalReport
         If LanguageOfReportInSalesReportPage = 1 Then
             ' Only the first table of the DataSet is bound to the report.
             r.SetDataSource(dt.Tables(0))
-            x = r
+            report = r
         Else
 
             r.SetDataSource(dt.Tables(0))
-            x = r
+            report = r
         End If
-        x.DataDefinition.FormulaFields("lblallcopyrightsreserved").Text = "'" & ChangeReports("lblallcopyrightsreserved") & "'"
+        report.DataDefinition.FormulaFields("lblallcopyrightsreserved").Text = "'" & ChangeReports("lblallcopyrightsreserved") & "'"
         Dim avg As New DataSet()
         For i = 0 To dt.Tables(0).Rows.Count - 1
             ' MasterStore decides which column holds the store number passed to AvaragP:
@@ -202,13 +202,13 @@ Partial Public Class PrintCrystalReport
         r.SetDataSource(dt.Tables(0))
 
         Try
-            x.PrintOptions.PrinterName = PrinterNameOfReportInSalesReportPage
+            report.PrintOptions.PrinterName = PrinterNameOfReportInSalesReportPage
         Catch ex As Exception
             Try
                 Dim moS = New Management.ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & Replace(Replace(PrinterNameOfReportInSalesReportPage, "\", "\\"), "'", "\'") & "%'")
                 Dim moC = moS.Get
                 For Each mo As Management.ManagementObject In moC
-                    x.PrintOptions.PrinterName = mo("name")
+                    report.PrintOptions.PrinterName = mo("name")
                 Next
                 Exit Try
             Catch ex2 As Exception
@@ -216,7 +216,7 @@ Partial Public Class PrintCrystalReport
             End Try
         End Try
 
-        Return x
+        Return report
     End Function
 
     Public Shared Function PrintJardA4(ByVal subCat As String, ByVal Main As String, Optional ByVal MasterStore As Boolean = False)
@@ -224,7 +224,7 @@ Partial Public Class PrintCrystalReport
         Dim dt As New DataSet
 
         dt = Product.QtyInStore(subCat, Main, MasterStore)
-        Dim x As New ReportDocument
+        Dim report As New ReportDocument
 
         Dim con As New SqlConnection(ConStr)
         Dim cmd As New SqlCommand()
@@ -236,10 +236,10 @@ Partial Public Class PrintCrystalReport
 
         If LanguageOfReportInSalesReportPage = 1 Then
             r.SetDataSource(dt.Tables(0))
-            x = r
+            report = r
         Else
             r.SetDataSource(dt.Tables(0))
-            x = r
+            report = r
         End If
         Dim avg As New DataSet()
         For i = 0 To dt.Tables(0).Rows.Count - 1
@@ -259,13 +259,13 @@ Partial Public Class PrintCrystalReport
         r.SetDataSource(dt.Tables(0))
 
         Try
-            x.PrintOptions.PrinterName = PrinterNameOfReportInSalesReportPage
+            report.PrintOptions.PrinterName = PrinterNameOfReportInSalesReportPage
         Catch ex As Exception
             Try
                 Dim moS = New Management.ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & Replace(Replace(PrinterNameOfReportInSalesReportPage, "\", "\\"), "'", "\'") & "%'")
                 Dim moC = moS.Get
                 For Each mo As Management.ManagementObject In moC
-                    x.PrintOptions.PrinterName = mo("name")
+                    report.PrintOptions.PrinterName = mo("name")
                 Next
                 Exit Try
             Catch ex2 As Exception
@@ -273,7 +273,7 @@ Partial Public Class PrintCrystalReport
             End Try
         End Try
 
-        Return x
+        Return report
     End Function
     ''' <summary>
     ''' Builds the stock report for one branch over the D1 to D2 date range.
@@ -283,30 +283,30 @@ Partial Public Class PrintCrystalReport
         Dim dt As New DataSet
 
         dt = Product.QtyOneStore(Branch, D1, D2)
-        Dim x As New ReportDocument
+        Dim report As New ReportDocument
 
         Dim r As New QtyOneStore
 
         If LanguageOfReportInSalesReportPage = 1 Then
             r.SetDataSource(dt)
-            x = r
+            report = r
         Else
             r.SetDataSource(dt)
-            x = r
+            report = r
 
 
         End If
 
-        x.DataDefinition.FormulaFields("lblallcopyrightsreserved").Text = "'" & ChangeReports("lblallcopyrightsreserved") & "'"
+        report.DataDefinition.FormulaFields("lblallcopyrightsreserved").Text = "'" & ChangeReports("lblallcopyrightsreserved") & "'"
 
         Try
-            x.PrintOptions.PrinterName = PrinterNameOfReportInSalesReportPage
+            report.PrintOptions.PrinterName = PrinterNameOfReportInSalesReportPage
         Catch ex As Exception
             Try
                 Dim moS = New Management.ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & Replace(Replace(PrinterNameOfReportInSalesReportPage, "\", "\\"), "'", "\'") & "%'")
                 Dim moC = moS.Get
                 For Each mo As Management.ManagementObject In moC
-                    x.PrintOptions.PrinterName = mo("name")
+                    report.PrintOptions.PrinterName = mo("name")
                 Next
                 Exit Try
             Catch ex2 As Exception
@@ -314,7 +314,7 @@ Partial Public Class PrintCrystalReport
             End Try
         End Try
 
-        Return x
+        Return report
     End Function
     ''' <summary>
     ''' Builds the purchased-quantity report for a branch, then overwrites each row's DQty with the
@@ -325,19 +325,19 @@ Partial Public Class PrintCrystalReport
         Dim dt As New DataSet
 
         dt = Product.QtyNew(Branch)
-        Dim x As New ReportDocument
+        Dim report As New ReportDocument
 
         Dim r As New QtyParchese
         Dim avg As New Data.DataSet()
         If LanguageOfReportInSalesReportPage = 1 Then
             r.SetDataSource(dt)
-            x = r
+            report = r
         Else
             r.SetDataSource(dt)
-            x = r
+            report = r
 
         End If
-        x.DataDefinition.FormulaFields("lblallcopyrightsreserved").Text = "'" & ChangeReports("lblallcopyrightsreserved") & "'"
+        report.DataDefinition.FormulaFields("lblallcopyrightsreserved").Text = "'" & ChangeReports("lblallcopyrightsreserved") & "'"
 
         For i = 0 To dt.Tables(0).Rows.Count - 1
             avg = Product.QtyNew2(dt.Tables(0).Rows(i)("Item_Barcode"))
@@ -352,13 +352,13 @@ Partial Public Class PrintCrystalReport
 
 
         Try
-            x.PrintOptions.PrinterName = PrinterNameOfReportInSalesReportPage
+            report.PrintOptions.PrinterName = PrinterNameOfReportInSalesReportPage
         Catch ex As Exception
             Try
                 Dim moS = New Management.ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & Replace(Replace(PrinterNameOfReportInSalesReportPage, "\", "\\"), "'", "\'") & "%'")
                 Dim moC = moS.Get
                 For Each mo As Management.ManagementObject In moC
-                    x.PrintOptions.PrinterName = mo("name")
+                    report.PrintOptions.PrinterName = mo("name")
                 Next
                 Exit Try
             Catch ex2 As Exception
@@ -367,7 +367,7 @@ Partial Public Class PrintCrystalReport
         End Try
 
 
-        Return x
+        Return report
     End Function
 
 End Class
