@@ -336,9 +336,9 @@ Partial Public Class PrintCrystalReport
                                 Try
                                     Dim PrinterName As String = dtAllPrinters.Rows(i1).Item("PrinterNameTex")
                                     Dim searcher As New Management.ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & PrinterName & "%'")
-                                    Dim dd As Management.ManagementObjectCollection = searcher.Get()
+                                    Dim matchingPrinters As Management.ManagementObjectCollection = searcher.Get()
 
-                                    For Each queryObj As Management.ManagementObject In dd
+                                    For Each queryObj As Management.ManagementObject In matchingPrinters
                                         Reports.PrintOptions.PrinterName = queryObj("name")
                                         RowPrinterFound = True
                                     Next
@@ -349,9 +349,9 @@ Partial Public Class PrintCrystalReport
                                 If Not RowPrinterFound Then
                                     Try
                                         Dim searcher As New Management.ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & PrintInvoicePrinterNameWithOutTDS & "%'")
-                                        Dim dd As Management.ManagementObjectCollection = searcher.Get()
+                                        Dim matchingPrinters As Management.ManagementObjectCollection = searcher.Get()
 
-                                        For Each queryObj As Management.ManagementObject In dd
+                                        For Each queryObj As Management.ManagementObject In matchingPrinters
                                             Reports.PrintOptions.PrinterName = queryObj("name")
                                         Next
                                     Catch ex2 As Exception
@@ -436,9 +436,9 @@ Partial Public Class PrintCrystalReport
                     Catch ex As Exception
                         Try
                             Dim searcher As New Management.ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & PrintHoldPrinterName & "%'")
-                            Dim dd As Management.ManagementObjectCollection = searcher.Get()
+                            Dim matchingPrinters As Management.ManagementObjectCollection = searcher.Get()
 
-                            For Each queryObj As Management.ManagementObject In dd
+                            For Each queryObj As Management.ManagementObject In matchingPrinters
                                 Report.PrintOptions.PrinterName = queryObj("name")
                             Next
                         Catch ex2 As Exception
@@ -557,9 +557,9 @@ Partial Public Class PrintCrystalReport
                                 Try
                                     Dim PrinterName As String = dtAllPrinters.Rows(i1).Item("PrinterNameTex")
                                     Dim searcher As New Management.ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & PrinterName & "%'")
-                                    Dim dd As Management.ManagementObjectCollection = searcher.Get()
+                                    Dim matchingPrinters As Management.ManagementObjectCollection = searcher.Get()
 
-                                    For Each queryObj As Management.ManagementObject In dd
+                                    For Each queryObj As Management.ManagementObject In matchingPrinters
                                         Reports.PrintOptions.PrinterName = queryObj("name")
                                     Next
                                 Catch ex2 As Exception
@@ -635,9 +635,9 @@ Partial Public Class PrintCrystalReport
                     Catch ex As Exception
                         Try
                             Dim searcher As New Management.ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & PrintHoldPrinterName & "%'")
-                            Dim dd As Management.ManagementObjectCollection = searcher.Get()
+                            Dim matchingPrinters As Management.ManagementObjectCollection = searcher.Get()
 
-                            For Each queryObj As Management.ManagementObject In dd
+                            For Each queryObj As Management.ManagementObject In matchingPrinters
                                 Report.PrintOptions.PrinterName = queryObj("name")
                             Next
                         Catch ex2 As Exception
@@ -736,9 +736,9 @@ Partial Public Class PrintCrystalReport
                             Catch ex As Exception
                                 Try
                                     Dim searcher As New Management.ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & PrintHoldPrinterName & "%'")
-                                    Dim dd As Management.ManagementObjectCollection = searcher.Get()
+                                    Dim matchingPrinters As Management.ManagementObjectCollection = searcher.Get()
 
-                                    For Each queryObj As Management.ManagementObject In dd
+                                    For Each queryObj As Management.ManagementObject In matchingPrinters
                                         Reports.PrintOptions.PrinterName = queryObj("name")
                                     Next
                                 Catch ex2 As Exception
@@ -772,9 +772,9 @@ Partial Public Class PrintCrystalReport
                                 Try
                                     Dim PrinterName As String = dtAllPrinters.Rows(i1).Item("PrinterNameTex")
                                     Dim searcher As New Management.ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & PrinterName & "%'")
-                                    Dim dd As Management.ManagementObjectCollection = searcher.Get()
+                                    Dim matchingPrinters As Management.ManagementObjectCollection = searcher.Get()
 
-                                    For Each queryObj As Management.ManagementObject In dd
+                                    For Each queryObj As Management.ManagementObject In matchingPrinters
                                         Reports.PrintOptions.PrinterName = queryObj("name")
                                     Next
                                 Catch ex2 As Exception
