@@ -99,7 +99,7 @@ Partial Public Class PrintCrystalReport
                 ' Backslashes and single quotes are escaped so the configured name can sit inside
                 ' a WQL string literal; the LIKE pattern matches any installed printer whose name
                 ' contains it.
-                Dim printerNameFilter As String = CStr(PrintOrderWithTDSPrinterName).Replace("\", "\\").Replace("'", "\'")
+                Dim printerNameFilter As String = PrintOrderWithTDSPrinterName.Replace("\", "\\").Replace("'", "\'")
                 Dim objMSearcher As New ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & printerNameFilter & "%'")
                 Dim InstalledPrinters As ManagementObjectCollection = objMSearcher.Get()
                 ' Every match is assigned in turn, so with several matches the last one returned

@@ -309,7 +309,7 @@ Partial Public Class PrintCrystalReport
                 Try
                     ' Backslashes and single quotes are escaped for the WQL LIKE string. The
                     ' percent signs make it a contains match.
-                    Dim printerNameFilter As String = CStr(PrintOrderWithOutTDSPrinterName).Replace("\", "\\").Replace("'", "\'")
+                    Dim printerNameFilter As String = PrintOrderWithOutTDSPrinterName.Replace("\", "\\").Replace("'", "\'")
                     Dim moS As ManagementObjectSearcher = New ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & printerNameFilter & "%'")
                     Dim moC As ManagementObjectCollection = moS.Get
 
