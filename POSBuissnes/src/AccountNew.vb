@@ -78,10 +78,7 @@ Public Class AccountNew
         Return POSDataAccess.AccountNewData.InsertAccount(Obj.Vo_date, Obj.TranNumber, Obj.AccountDetailNO, Obj.VoutcherTypeNo, Obj.Vo_no, Obj.Debt, Obj.Credit, Obj.C_Debt, Obj.C_Credit, Obj.Subject, Obj.CostCenter, Obj.TranType, Obj.SalesMan, Obj.Fix, Obj.cname, Obj.Month, Obj.Year, Obj.FixMonth, Obj.CConverter, Obj.CurrancyID, Obj.TranStatusID, Obj.UserTypeID, Obj.CompanyID, Obj.Fname1, Obj.Fname2, Obj.First, Obj.last, Obj.UserName)
     End Function
     Public Shared Function SupplierAcc(SupplierID) As String
-        Dim Supplier As String
-        Supplier = CStr(SupplierID.ToString())
-        Supplier = Supplier
-        Return Supplier
+        Return SupplierID.ToString()
     End Function
 
 End Class
