@@ -116,7 +116,7 @@ Partial Public Class PrintCrystalReport
             If dtdbkan.Rows.Count > 0 Then
                 ' With 1, the whole list goes to the single hold printer. Otherwise every
                 ' installed printer is visited and gets only the items routed to it.
-                If SharedModule.PrintTypeOfKitchenPrinterName = 1 Then
+                If SharedModule.PrintTypeOfKitchenPrinterName = TypeOfKitchenPrinterName.ByThePrinterOfTheSetting Then
                     If SharedModule.TypeOfSystemIsRestaurant = SharedModule.WithOutTimeCounter Then
                         If SharedModule.PrintHoldLanguage = 1 Then
                             crReportDocument.Load("Rpt\DeliveryCrystalReports.rpt", OpenReportMethod.OpenReportByDefault)
@@ -302,7 +302,7 @@ Partial Public Class PrintCrystalReport
             ' The cancel ticket reuses crReportDocument and loads the layout again over the
             ' new-order one. Its data source and all parameters are therefore set afresh below.
             If dtsyaraa.Rows.Count > 0 Then
-                If SharedModule.PrintTypeOfKitchenPrinterName = 1 Then
+                If SharedModule.PrintTypeOfKitchenPrinterName = TypeOfKitchenPrinterName.ByThePrinterOfTheSetting Then
                     If SharedModule.TypeOfSystemIsRestaurant = SharedModule.WithOutTimeCounter Then
                         If SharedModule.PrintHoldLanguage = 1 Then
                             crReportDocument.Load("Rpt\DeliveryCrystalReports.rpt", OpenReportMethod.OpenReportByDefault)
@@ -443,7 +443,7 @@ Partial Public Class PrintCrystalReport
             ' Additions print last, after the new-order and cancel tickets. On a single printer
             ' they come out in that order.
             If dtintOrderMaster.Rows.Count > 0 Then
-                If SharedModule.PrintTypeOfKitchenPrinterName = 1 Then
+                If SharedModule.PrintTypeOfKitchenPrinterName = TypeOfKitchenPrinterName.ByThePrinterOfTheSetting Then
                     If SharedModule.TypeOfSystemIsRestaurant = SharedModule.WithOutTimeCounter Then
                         If SharedModule.PrintHoldLanguage = 1 Then
                             crReportDocument.Load("Rpt\DeliveryCrystalReports.rpt", OpenReportMethod.OpenReportByDefault)

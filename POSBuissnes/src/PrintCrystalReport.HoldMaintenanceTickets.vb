@@ -133,7 +133,7 @@ Partial Public Class PrintCrystalReport
             If dtMainOrder.Rows.Count > 0 Then
                 ' A value of 1 sends each change set to one printer. Any other value splits it
                 ' across the printers returned by dtGetAllPrintersInstalledOnComputer.
-                If PrintTypeOfKitchenPrinterName = 1 Then   ' print all item and order in groub screen
+                If PrintTypeOfKitchenPrinterName = TypeOfKitchenPrinterName.ByThePrinterOfTheSetting Then   ' print all item and order in groub screen
                     ' In this single-printer path the template is chosen by system type. The
                     ' per-printer path below chooses it by nR_ID instead.
                     If SharedModule.TypeOfSystemIsRestaurant = WithOutTimeCounter Then
@@ -385,7 +385,7 @@ Partial Public Class PrintCrystalReport
             If dtslaveupdate.Rows.Count > 0 Then
                 ' dtslaveupdate is printed with removal captions: ParamStatusOfHoldDel and
                 ' ParamCancel, or the fixed Arabic captions when StatusOfHold is not 1.
-                If PrintTypeOfKitchenPrinterName = 1 Then   ' print all item and order in groub screen
+                If PrintTypeOfKitchenPrinterName = TypeOfKitchenPrinterName.ByThePrinterOfTheSetting Then   ' print all item and order in groub screen
                     If SharedModule.TypeOfSystemIsRestaurant = WithOutTimeCounter Then
                         If StatusOfHold = 1 Then
                             ' This reuses the template objects from the main-order section.
@@ -586,7 +586,7 @@ Partial Public Class PrintCrystalReport
                 '-------OrderMaintenance
 
 
-                If PrintTypeOfKitchenPrinterName = 1 Then   ' print all item and order in groub screen
+                If PrintTypeOfKitchenPrinterName = TypeOfKitchenPrinterName.ByThePrinterOfTheSetting Then   ' print all item and order in groub screen
                     If SharedModule.TypeOfSystemIsRestaurant = WithOutTimeCounter Then
                         If StatusOfHold = 1 Then
                             RepHoldMaintenance.SetDataSource(dtslaveadd)

@@ -118,7 +118,7 @@ Partial Public Class PrintCrystalReport
                 ' Mode 1 sends one ticket per section to the single configured printer. Any other
                 ' value prints one ticket per installed printer that has items of this hold routed
                 ' to it.
-                If PrintTypeOfKitchenPrinterName = 1 Then
+                If PrintTypeOfKitchenPrinterName = TypeOfKitchenPrinterName.ByThePrinterOfTheSetting Then
                     ' In the single-printer mode, the customer-name template is used whenever the
                     ' system has a time counter, whatever the language. The per-printer mode makes
                     ' this choice on nR_ID = -1 instead.
@@ -302,7 +302,7 @@ Partial Public Class PrintCrystalReport
                 ' The deletion ticket reuses rpDocument, rpDocumentArabic or
                 ' rpDocumentWithCustomerName. SetDataSource rebinds it from dtTable to dtDelete,
                 ' so any parameter not set again here keeps its value from the new-items ticket.
-                If PrintTypeOfKitchenPrinterName = 1 Then
+                If PrintTypeOfKitchenPrinterName = TypeOfKitchenPrinterName.ByThePrinterOfTheSetting Then
                     If (TypeOfSystemIsRestaurant = WithOutTimeCounter) Then
                         If ValueOfRDLCbaseOnLanguage = 1 Then
                             rpDocument.SetDataSource(dtDelete)
@@ -434,7 +434,7 @@ Partial Public Class PrintCrystalReport
             If (dtTempOrder.Rows.Count > 0) Then
                 ' As with deletions, the shared single-printer report objects are rebound, here to
                 ' dtTempOrder.
-                If PrintTypeOfKitchenPrinterName = 1 Then
+                If PrintTypeOfKitchenPrinterName = TypeOfKitchenPrinterName.ByThePrinterOfTheSetting Then
                     If (TypeOfSystemIsRestaurant = WithOutTimeCounter) Then
                         If ValueOfRDLCbaseOnLanguage = 1 Then
                             rpDocument.SetDataSource(dtTempOrder)

@@ -120,7 +120,7 @@ Partial Public Class PrintCrystalReport
             If dtInformationForPrintBarcodeNotDelete.Rows.Count > 0 Then
                 ' A value of 1 sends the whole ticket to the single label printer. Any other value
                 ' splits the items by the printer each one is assigned to.
-                If PrintTypeOfKitchenPrinterName = 1 Then
+                If PrintTypeOfKitchenPrinterName = TypeOfKitchenPrinterName.ByThePrinterOfTheSetting Then
                     If TypeOfSystemIsRestaurant = WithOutTimeCounter Then
                         If PrintHoldLanguage = 1 Then
                             rpt.Load("Rpt\MaintenanceCrystalReportsLabel.rpt", CrystalDecisions.Shared.OpenReportMethod.OpenReportByDefault)
@@ -309,7 +309,7 @@ Partial Public Class PrintCrystalReport
             ' This reuses rpt from the new-order ticket by loading a template again. Every
             ' parameter the template needs must be set again.
             If MaintenanceDelete.Rows.Count > 0 Then
-                If PrintTypeOfKitchenPrinterName = 1 Then
+                If PrintTypeOfKitchenPrinterName = TypeOfKitchenPrinterName.ByThePrinterOfTheSetting Then
                     If TypeOfSystemIsRestaurant = WithOutTimeCounter Then
 
                         If PrintHoldLanguage = 1 Then
@@ -445,7 +445,7 @@ Partial Public Class PrintCrystalReport
             ' This also reuses rpt after the new-order and delete tickets. The same rule applies:
             ' set every parameter again.
             If MaintenanceAdd.Rows.Count > 0 Then
-                If PrintTypeOfKitchenPrinterName = 1 Then
+                If PrintTypeOfKitchenPrinterName = TypeOfKitchenPrinterName.ByThePrinterOfTheSetting Then
                     If TypeOfSystemIsRestaurant = WithOutTimeCounter Then
                         If PrintHoldLanguage = 1 Then
                             rpt.Load("Rpt\MaintenanceCrystalReportsLabel.rpt", CrystalDecisions.Shared.OpenReportMethod.OpenReportByDefault)

@@ -156,7 +156,7 @@ Partial Public Class PrintCrystalReport
                 ' When PrintTypeOfKitchenPrinterName is 1, one ticket goes to the hold printer.
                 ' Any other value prints one ticket per installed printer, holding only the items
                 ' routed to that printer.
-                If PrintTypeOfKitchenPrinterName = 1 Then
+                If PrintTypeOfKitchenPrinterName = TypeOfKitchenPrinterName.ByThePrinterOfTheSetting Then
                     ' In the single-printer path the system type picks the layout, while the
                     ' per-printer path below uses nR_ID for the same choice.
                     If TypeOfSystemIsRestaurant = WithOutTimeCounter Then
@@ -371,7 +371,7 @@ Partial Public Class PrintCrystalReport
             ' A cancel ticket prints whenever dtDeletedFromOrder has rows, including the
             ' zero-quantity lines appended above.
             If dtDeletedFromOrder.Rows.Count > 0 Then
-                If PrintTypeOfKitchenPrinterName = 1 Then
+                If PrintTypeOfKitchenPrinterName = TypeOfKitchenPrinterName.ByThePrinterOfTheSetting Then
                     If TypeOfSystemIsRestaurant = WithOutTimeCounter Then
                         If PrintHoldLanguage = 1 Then
                             daReportCashiering.SetDataSource(dtDeletedFromOrder)
@@ -548,7 +548,7 @@ Partial Public Class PrintCrystalReport
             ' An add ticket prints whenever dtAdded has rows.
             If dtAdded.Rows.Count > 0 Then
 
-                If PrintTypeOfKitchenPrinterName = 1 Then
+                If PrintTypeOfKitchenPrinterName = TypeOfKitchenPrinterName.ByThePrinterOfTheSetting Then
                     If TypeOfSystemIsRestaurant = WithOutTimeCounter Then
                         If PrintHoldLanguage = 1 Then
                             daReportCashiering.SetDataSource(dtAdded)

@@ -150,7 +150,7 @@ Partial Public Class PrintCrystalReport
             If dtOrderNew.Rows.Count > 0 Then
                 ' A value of 1 sends the whole ticket to PrintHoldPrinterName. Any other value
                 ' sends each installed printer only the items routed to it.
-                If PrintTypeOfKitchenPrinterName = 1 Then
+                If PrintTypeOfKitchenPrinterName = TypeOfKitchenPrinterName.ByThePrinterOfTheSetting Then
 
                     ' This branch chooses the layout by TypeOfSystemIsRestaurant. The per-printer
                     ' branch below chooses it by nR_ID = -1 instead.
@@ -385,7 +385,7 @@ Partial Public Class PrintCrystalReport
             ' its source. That source also includes the zero-quantity rows added above.
             If dtDeleteOrder.Rows.Count > 0 Then
 
-                If PrintTypeOfKitchenPrinterName = 1 Then
+                If PrintTypeOfKitchenPrinterName = TypeOfKitchenPrinterName.ByThePrinterOfTheSetting Then
 
                     If TypeOfSystemIsRestaurant = WithOutTimeCounter Then
                         If PrintHoldLanguage = 1 Then
@@ -559,7 +559,7 @@ Partial Public Class PrintCrystalReport
             End If
             If dtAddOrder.Rows.Count > 0 Then
 
-                If PrintTypeOfKitchenPrinterName = 1 Then
+                If PrintTypeOfKitchenPrinterName = TypeOfKitchenPrinterName.ByThePrinterOfTheSetting Then
 
                     If TypeOfSystemIsRestaurant = WithOutTimeCounter Then
                         If PrintHoldLanguage = 1 Then

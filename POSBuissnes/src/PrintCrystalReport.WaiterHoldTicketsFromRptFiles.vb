@@ -107,7 +107,7 @@ Partial Public Class PrintCrystalReport
             If dt.Rows.Count > 0 Then
                 ' 1 sends each ticket whole to PrintHoldPrinterName. Any other value prints one
                 ' ticket per installed printer, holding only the items mapped to that printer.
-                If PrintTypeOfKitchenPrinterName = 1 Then
+                If PrintTypeOfKitchenPrinterName = TypeOfKitchenPrinterName.ByThePrinterOfTheSetting Then
                     ' Only the system without a time counter has an Arabic layout. The other
                     ' system always uses the customer-name layout, which takes the extra
                     ' ShortNameOfTheNumbering parameter.
@@ -280,7 +280,7 @@ Partial Public Class PrintCrystalReport
             If dtDeleteItem.Rows.Count > 0 Then
                 ' Same single-printer or per-printer split as the new-order ticket, but this data
                 ' source is the cancelled rows.
-                If PrintTypeOfKitchenPrinterName = 1 Then
+                If PrintTypeOfKitchenPrinterName = TypeOfKitchenPrinterName.ByThePrinterOfTheSetting Then
                     If TypeOfSystemIsRestaurant = WithOutTimeCounter Then
                         If PrintHoldLanguage = 1 Then
                             report.Load("Rpt\HoldCrystalReports.rpt")
@@ -412,7 +412,7 @@ Partial Public Class PrintCrystalReport
 
             'Print Add item From Master item
             If dtAddItem.Rows.Count > 0 Then
-                If PrintTypeOfKitchenPrinterName = 1 Then
+                If PrintTypeOfKitchenPrinterName = TypeOfKitchenPrinterName.ByThePrinterOfTheSetting Then
                     If TypeOfSystemIsRestaurant = WithOutTimeCounter Then
                         If PrintHoldLanguage = 1 Then
                             report.Load("Rpt\HoldCrystalReports.rpt")
