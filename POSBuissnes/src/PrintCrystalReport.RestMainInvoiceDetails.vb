@@ -41,7 +41,7 @@ Partial Public Class PrintCrystalReport
 
         If LanguageOfInvoiceOnClickButtonPrintInvoice = 1 Then
             If dt.Rows(0)("Comp_UnderTax") = True Then
-                If TypeOfInvoiceOnClickButtonPrintInvoice = 0 Then
+                If TypeOfInvoiceOnClickButtonPrintInvoice = TypeOfInvoice.NormalTwoPrintInvoice Then
                     MyReportWithTDS.SetDataSource(dt)
                     MyReport = MyReportWithTDS
                     ' A formula field's text is a Crystal formula, so each translated label is
@@ -100,7 +100,7 @@ Partial Public Class PrintCrystalReport
                     LineNo = 2
                 End If
             Else
-                If TypeOfInvoiceOnClickButtonPrintInvoice = 0 Then
+                If TypeOfInvoiceOnClickButtonPrintInvoice = TypeOfInvoice.NormalTwoPrintInvoice Then
                     MyReportNUWithTDS.SetDataSource(dt)
                     MyReport = MyReportNUWithTDS
                     MyReport.DataDefinition.FormulaFields("lblInvoiceNumber").Text = "'" & ChangeReports("lblInvoiceNumber") & "'"
@@ -145,7 +145,7 @@ Partial Public Class PrintCrystalReport
             ' The Arabic layouts keep their own captions. Only the one without tax registration
             ' and with type 0 has a label replaced.
             If dt.Rows(0)("Comp_UnderTax") = True Then
-                If TypeOfInvoiceOnClickButtonPrintInvoice = 0 Then
+                If TypeOfInvoiceOnClickButtonPrintInvoice = TypeOfInvoice.NormalTwoPrintInvoice Then
                     MyReportArabic.SetDataSource(dt)
                     MyReport = MyReportArabic
                     LineNo = 5
@@ -155,7 +155,7 @@ Partial Public Class PrintCrystalReport
                     LineNo = 6
                 End If
             Else
-                If TypeOfInvoiceOnClickButtonPrintInvoice = 0 Then
+                If TypeOfInvoiceOnClickButtonPrintInvoice = TypeOfInvoice.NormalTwoPrintInvoice Then
                     MyReportNUArabic.SetDataSource(dt)
                     MyReport = MyReportNUArabic
                     MyReport.DataDefinition.FormulaFields("lblallcopyrightsreserved").Text = "'" & ChangeReports("lblallcopyrightsreserved") & "'"
