@@ -95,26 +95,26 @@ Partial Public Class PrintCrystalReport
     ''' </summary>
     Private Shared Sub DivisionTheOrder(ByVal PrintKitchenLanguage As Integer, ByVal nR_ID As Integer)
         'Call Chech For Printers
-        Dim t As DataTable = dtGetAllPrintersInstalledOnComputer()
-        Dim d As New DataTable
+        Dim installedPrinters As DataTable = dtGetAllPrintersInstalledOnComputer()
+        Dim printerItems As New DataTable
         Select Case True
             Case Else
 
-                For Counter As Integer = 0 To t.Rows.Count - 1
-                    d = New DataTable
+                For Counter As Integer = 0 To installedPrinters.Rows.Count - 1
+                    printerItems = New DataTable
                     ' Items are looked up by printer name, so a printer with no items in the last
                     ' order gets no ticket.
-                    d = PrintCrystalReportDataAcces.Get_ItemOfLastOrderByGroupNumber(t.Rows(Counter).Item("PrinterNameTex"), r_CompID, r_BranchID)
+                    printerItems = PrintCrystalReportDataAcces.Get_ItemOfLastOrderByGroupNumber(installedPrinters.Rows(Counter).Item("PrinterNameTex"), r_CompID, r_BranchID)
 
-                    If d.Rows.Count > 0 Then
-                        Dim A As Integer = 0
+                    If printerItems.Rows.Count > 0 Then
+                        Dim currentOrderNumber As Integer = 0
                         Dim qty As Integer = 0
                         'Call Funtion to Get My Order Number after Execute the Query
-                        A = PrintCrystalReportDataAcces.Get_CurrentOrderNumber(StartTime, r_CompID, r_BranchID)
+                        currentOrderNumber = PrintCrystalReportDataAcces.Get_CurrentOrderNumber(StartTime, r_CompID, r_BranchID)
                         'Check the order number settings
                         Dim settings As String() = programsettings.GetAllSettings(POSDataAccess.SharedModule.PointNumber, r_CompID, r_BranchID)
 
-                        If A > CInt(settings(199)) And CInt(settings(199)) <> 0 Then
+                        If currentOrderNumber > CInt(settings(199)) And CInt(settings(199)) <> 0 Then
                         End If
                         'check the tbl where was the crystal file 
                         Dim rptIn As New CrystalDecisions.CrystalReports.Engine.ReportDocument
@@ -127,7 +127,7 @@ Partial Public Class PrintCrystalReport
 
                             If PrintKitchenLanguage = 1 Then
 
-                                RPTUpDateInvoice.SetDataSource(d) 'bind CR to the dt
+                                RPTUpDateInvoice.SetDataSource(printerItems) 'bind CR to the dt
 
                                 rptIn = RPTUpDateInvoice
 
@@ -137,14 +137,14 @@ Partial Public Class PrintCrystalReport
                                 rptIn.DataDefinition.FormulaFields("lblQty").Text = ("'" & ChangeReports("lblQty") & "'")
 
                             Else
-                                RPTUpDateInvoiceArabic.SetDataSource(d) 'bind CR to the dt
+                                RPTUpDateInvoiceArabic.SetDataSource(printerItems) 'bind CR to the dt
                                 rptIn = RPTUpDateInvoiceArabic
                             End If
 
                         Else    'Hold Order with Name
                             ' The hold layout is used for both languages and always gets the
                             ' English labels.
-                            RPTUpDateInvoiceWithCustomerName.SetDataSource(d) 'bind CR to the dt
+                            RPTUpDateInvoiceWithCustomerName.SetDataSource(printerItems) 'bind CR to the dt
                             rptIn = RPTUpDateInvoiceWithCustomerName
 
                             rptIn.DataDefinition.FormulaFields("lblRequestTime").Text = ("'" & ChangeReports("lblRequestTime") & "'")
@@ -155,7 +155,7 @@ Partial Public Class PrintCrystalReport
                         End If
 
                         If nR_ID = -1 Then  'Print Normal Order Invoices 
-                            rptIn.SetParameterValue("OrderNumber", A)
+                            rptIn.SetParameterValue("OrderNumber", currentOrderNumber)
                         Else    'Print Hold Order Invoices 
                             ' The hold values come from the shared _R_ fields rather than from
                             ' nR_ID, so those fields must be set before this method runs.
@@ -169,27 +169,27 @@ Partial Public Class PrintCrystalReport
                         If PrintKitchenLanguage = 1 Then
                             ' Only the first row's order type is read, so each ticket shows a
                             ' single type.
-                            If d.Rows(0).Item("Order_Type_No") = OrderType.Delivery Then
+                            If printerItems.Rows(0).Item("Order_Type_No") = OrderType.Delivery Then
                                 ' English type names come from ChangeReports, while the Arabic
                                 ' ones below are fixed text.
                                 rptIn.SetParameterValue("OrderType", ChangeReports("ParamDelivery"))
-                            ElseIf d.Rows(0).Item("Order_Type_No") = OrderType.Table Then
+                            ElseIf printerItems.Rows(0).Item("Order_Type_No") = OrderType.Table Then
                                 rptIn.SetParameterValue("OrderType", ChangeReports("ParamTable"))
-                            ElseIf d.Rows(0).Item("Order_Type_No") = OrderType.TakeAway Then
+                            ElseIf printerItems.Rows(0).Item("Order_Type_No") = OrderType.TakeAway Then
                                 rptIn.SetParameterValue("OrderType", ChangeReports("ParamTakeAway"))
-                            ElseIf d.Rows(0).Item("Order_Type_No") = OrderType.Order Then
+                            ElseIf printerItems.Rows(0).Item("Order_Type_No") = OrderType.Order Then
                                 rptIn.SetParameterValue("OrderType", ChangeReports("ParamOrder"))
                             Else
                                 rptIn.SetParameterValue("OrderType", ChangeReports("ParamPaidTable"))
                             End If
                         Else
-                            If d.Rows(0).Item("Order_Type_No") = OrderType.Delivery Then
+                            If printerItems.Rows(0).Item("Order_Type_No") = OrderType.Delivery Then
                                 rptIn.SetParameterValue("OrderType", " توصيل ")
-                            ElseIf d.Rows(0).Item("Order_Type_No") = OrderType.Table Then
+                            ElseIf printerItems.Rows(0).Item("Order_Type_No") = OrderType.Table Then
                                 rptIn.SetParameterValue("OrderType", " طاولة ")
-                            ElseIf d.Rows(0).Item("Order_Type_No") = OrderType.TakeAway Then
+                            ElseIf printerItems.Rows(0).Item("Order_Type_No") = OrderType.TakeAway Then
                                 rptIn.SetParameterValue("OrderType", " سفري ")
-                            ElseIf d.Rows(0).Item("Order_Type_No") = OrderType.Order Then
+                            ElseIf printerItems.Rows(0).Item("Order_Type_No") = OrderType.Order Then
                                 rptIn.SetParameterValue("OrderType", " تواصي ")
                             Else
                                 rptIn.SetParameterValue("OrderType", "طاولة مدفوعة")
@@ -199,7 +199,7 @@ Partial Public Class PrintCrystalReport
                         Try
                             ' If the printer name cannot be set, the error is ignored and the
                             ' ticket still prints on whatever printer the report already has.
-                            rptIn.PrintOptions.PrinterName = t.Rows(Counter).Item("PrinterNameTex")
+                            rptIn.PrintOptions.PrinterName = installedPrinters.Rows(Counter).Item("PrinterNameTex")
                         Catch ex As Exception
 
                         End Try
@@ -211,7 +211,7 @@ Partial Public Class PrintCrystalReport
                         RPTUpDateInvoiceWithCustomerName.Dispose()
                         RPTUpDateInvoiceArabic.Dispose()
                         System.GC.Collect()
-                        d.Dispose()
+                        printerItems.Dispose()
 
                     End If
                 Next
@@ -219,7 +219,7 @@ Partial Public Class PrintCrystalReport
 
         End Select
 
-        t.Dispose()
+        installedPrinters.Dispose()
 
     End Sub
 
