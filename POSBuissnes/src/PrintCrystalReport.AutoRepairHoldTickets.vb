@@ -261,8 +261,8 @@ Partial Public Class PrintCrystalReport
                             Catch ex As Exception
                                 Dim Found As Boolean = False
                                 Try
-                                    Dim sq As String = dtGetAllPrintersInstalledOnComputer.Rows(l)("PrinterNameTex")
-                                    Dim query As New ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & sq & "%'")
+                                    Dim printerName As String = dtGetAllPrintersInstalledOnComputer.Rows(l)("PrinterNameTex")
+                                    Dim query As New ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & printerName & "%'")
                                     Dim col As ManagementObjectCollection = query.Get()
                                     Dim printer As ManagementObject
                                     For Each printer In col
@@ -463,8 +463,8 @@ Partial Public Class PrintCrystalReport
                                 report1.PrintOptions.PrinterName = dtGetAllPrintersInstalledOnComputer.Rows(l)("PrinterNameTex")
                             Catch ex As Exception
                                 Try
-                                    Dim sq As String = dtGetAllPrintersInstalledOnComputer.Rows(l)("PrinterNameTex")
-                                    Dim query As New ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & sq & "%'")
+                                    Dim printerName As String = dtGetAllPrintersInstalledOnComputer.Rows(l)("PrinterNameTex")
+                                    Dim query As New ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & printerName & "%'")
                                     Dim col As ManagementObjectCollection = query.Get()
                                     Dim printer As ManagementObject
                                     For Each printer In col
@@ -647,8 +647,8 @@ Partial Public Class PrintCrystalReport
                                 report_Slave2.PrintOptions.PrinterName = dtGetAllPrintersInstalledOnComputer.Rows(l)("PrinterNameTex")
                             Catch ex As Exception
                                 Try
-                                    Dim sq As String = dtGetAllPrintersInstalledOnComputer.Rows(l)("PrinterNameTex")
-                                    Dim query As New ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & sq & "%'")
+                                    Dim printerName As String = dtGetAllPrintersInstalledOnComputer.Rows(l)("PrinterNameTex")
+                                    Dim query As New ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & printerName & "%'")
                                     Dim col As ManagementObjectCollection = query.Get()
                                     Dim printer As ManagementObject
                                     For Each printer In col
