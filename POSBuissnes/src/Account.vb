@@ -78,15 +78,15 @@ Public Class Account
     ''' member, unlike the shared calls elsewhere in this class.
     ''' </summary>
     Public Shared Function InsertInTranDayDebitInv(ByVal TranNumber, ByVal AccountDetailNODebit, ByVal AccountDetailNOInv, ByVal AccountDetailNOTax, ByVal Debt, ByVal CreditInv, ByVal CreditTax, ByVal Subject, ByVal VoutcherTypeNo, ByVal Vo_no) As Integer
-        Dim d As POSDataAccess.AccountDataAccess = New POSDataAccess.AccountDataAccess
-        Return d.InsertInTranDayDebitInv(TranNumber, AccountDetailNODebit, AccountDetailNOInv, AccountDetailNOTax, Debt, CreditInv, CreditTax, Subject, VoutcherTypeNo, Vo_no, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
+        Dim accountData As POSDataAccess.AccountDataAccess = New POSDataAccess.AccountDataAccess
+        Return accountData.InsertInTranDayDebitInv(TranNumber, AccountDetailNODebit, AccountDetailNOInv, AccountDetailNOTax, Debt, CreditInv, CreditTax, Subject, VoutcherTypeNo, Vo_no, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function InsertInTranDayCreditVou(ByVal TranNumber, ByVal AccountDetailNOCredit, ByVal AccountDetailNOVou, ByVal AccountDetailNOTax, ByVal Credit, ByVal DebtVou, ByVal DebtTax, ByVal Subject, ByVal VoutcherTypeNo, ByVal Vo_no) As Integer
-        Dim d As POSDataAccess.AccountDataAccess = New POSDataAccess.AccountDataAccess
+        Dim accountData As POSDataAccess.AccountDataAccess = New POSDataAccess.AccountDataAccess
         ' This reuses the debit-invoice routine, which takes arguments by position. The credit
         ' account and amount go in the debit slots, and the voucher account and its amounts go in
         ' the invoice slots.
-        Return d.InsertInTranDayDebitInv(TranNumber, AccountDetailNOCredit, AccountDetailNOVou, AccountDetailNOTax, Credit, DebtVou, DebtTax, Subject, VoutcherTypeNo, Vo_no, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
+        Return accountData.InsertInTranDayDebitInv(TranNumber, AccountDetailNOCredit, AccountDetailNOVou, AccountDetailNOTax, Credit, DebtVou, DebtTax, Subject, VoutcherTypeNo, Vo_no, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function GetTotalinvoice(ByVal Sell_Date As DateTime, ByVal InvoiceNo As Integer) As DataTable
         Return POSDataAccess.AccountDataAccess.GetTotalinvoice(Sell_Date, InvoiceNo, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
