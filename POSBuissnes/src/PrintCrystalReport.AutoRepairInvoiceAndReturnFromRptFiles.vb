@@ -27,14 +27,14 @@ Partial Public Class PrintCrystalReport
         End If
 
 
-        Dim dtInnotone As New DataTable
-        dtInnotone = SalesReportMaker.GetAllInformationAboutTax(CompanyIncludeTax, InvoiceID, "-1", "-1", ":", ":", point_No)
+        Dim dtInvoiceInformation As New DataTable
+        dtInvoiceInformation = SalesReportMaker.GetAllInformationAboutTax(CompanyIncludeTax, InvoiceID, "-1", "-1", ":", ":", point_No)
 
         Dim rptDocument As New ReportDocument
         ' The template has four dimensions. Comp_UnderTax picks the tax or NU layout, with NU used
         ' when no rows come back. PrintInvoiceLanguage = 1 picks English and any other value
         ' Arabic. PrintToA4 picks the A4 or the narrow variant.
-        If dtInnotone.Rows.Count > 0 AndAlso dtInnotone.Rows(0)("Comp_UnderTax") = True Then
+        If dtInvoiceInformation.Rows.Count > 0 AndAlso dtInvoiceInformation.Rows(0)("Comp_UnderTax") = True Then
             If PrintInvoiceLanguage = 1 Then
                 If PrintToA4 = False Then
                     rptDocument.Load("Rpt\AutoRepair\DetailsOfInvoice.rpt")
@@ -73,7 +73,7 @@ Partial Public Class PrintCrystalReport
             ' The amount in words comes from Paid_Value. If the table is empty or the template has
             ' no TotalText formula, the exception is swallowed and the template keeps its own
             ' text.
-            rptDocument.DataDefinition.FormulaFields.Item("TotalText").Text = "'" & JDWORDS(dtInnotone.Rows(0)("Paid_Value")) & ""
+            rptDocument.DataDefinition.FormulaFields.Item("TotalText").Text = "'" & JDWORDS(dtInvoiceInformation.Rows(0)("Paid_Value")) & ""
 
 
         Catch ex As Exception
@@ -83,32 +83,32 @@ Partial Public Class PrintCrystalReport
             ' If VerifyDatabase throws because the template schema differs, the data source is
             ' still set, so printing goes ahead.
             rptDocument.VerifyDatabase()
-            rptDocument.SetDataSource(dtInnotone)
+            rptDocument.SetDataSource(dtInvoiceInformation)
         Catch ex As Exception
 
-            rptDocument.SetDataSource(dtInnotone)
+            rptDocument.SetDataSource(dtInvoiceInformation)
         End Try
 
 
         ' Parameters are set and printing happens only when the query returned rows. The document
         ' is still closed below either way.
-        If dtInnotone.Rows.Count > 0 Then
+        If dtInvoiceInformation.Rows.Count > 0 Then
             ' A missing or empty tax number becomes a single space, so the TaxNumber parameter
             ' always gets a value.
-            If dtInnotone.Rows(0)("Tax_Number").Equals(DBNull.Value) = True OrElse dtInnotone.Rows(0)("Tax_Number") = "" Then
+            If dtInvoiceInformation.Rows(0)("Tax_Number").Equals(DBNull.Value) = True OrElse dtInvoiceInformation.Rows(0)("Tax_Number") = "" Then
                 rptDocument.SetParameterValue("TaxNumber", " ")
             Else
 
                 If PrintInvoiceLanguage = 1 Then
-                    rptDocument.SetParameterValue("TaxNumber", "Tax Number :" & dtInnotone.Rows(0)("Tax_Number"))
+                    rptDocument.SetParameterValue("TaxNumber", "Tax Number :" & dtInvoiceInformation.Rows(0)("Tax_Number"))
                 Else
-                    rptDocument.SetParameterValue("TaxNumber", dtInnotone.Rows(0)("Tax_Number") & " : الرقم الضريبي")
+                    rptDocument.SetParameterValue("TaxNumber", dtInvoiceInformation.Rows(0)("Tax_Number") & " : الرقم الضريبي")
                 End If
 
             End If
             ' Only delivery orders carry DeliveryValueInGeneral, and every other order type shows
             ' 0.
-            If dtInnotone.Rows(0)("Order_Type_No") = OrderType.Delivery Then
+            If dtInvoiceInformation.Rows(0)("Order_Type_No") = OrderType.Delivery Then
 
 
                 rptDocument.SetParameterValue("DeliveryValue", DeliveryValueInGeneral)
@@ -147,7 +147,7 @@ Partial Public Class PrintCrystalReport
             ' The copy count depends on order type. For example, NoOfInvoiceCopys = 2 runs the
             ' loop for i = 0 and 1, giving two print jobs. A count of zero or less prints nothing
             ' for that type, and any other order type prints once.
-            Select Case dtInnotone.Rows(0)("Order_Type_No")
+            Select Case dtInvoiceInformation.Rows(0)("Order_Type_No")
                 Case OrderType.TakeAway
                     For i As Integer = 0 To NoOfInvoiceCopys - 1
                         ' PrintToPrinter(1, True, 0, 0) sends one collated copy of every page.
@@ -170,7 +170,7 @@ Partial Public Class PrintCrystalReport
         rptDocument.Close()
         rptDocument.Dispose()
         GC.Collect()
-        dtInnotone.Dispose()
+        dtInvoiceInformation.Dispose()
 
 
     End Sub
@@ -361,11 +361,11 @@ Partial Public Class PrintCrystalReport
     Public Shared Sub PrintDetailsOfInvoiceByInvoiceIDWhitoutTDSAutoRepair1111(ByVal InvoiceID As Integer, ByVal point_No As Integer, ByVal CompanyIncludeTax As Boolean, ByVal CarInformation As String)
 
 
-        Dim dtInnotone As New DataTable
-        dtInnotone = SalesReportMaker.GetAllInformationAboutTax(CompanyIncludeTax, InvoiceID, "-1", "-1", ":", ":", point_No)
+        Dim dtInvoiceInformation As New DataTable
+        dtInvoiceInformation = SalesReportMaker.GetAllInformationAboutTax(CompanyIncludeTax, InvoiceID, "-1", "-1", ":", ":", point_No)
 
         Dim rptDocument As New ReportDocument
-        If dtInnotone.Rows.Count > 0 AndAlso dtInnotone.Rows(0)("Comp_UnderTax") = True Then
+        If dtInvoiceInformation.Rows.Count > 0 AndAlso dtInvoiceInformation.Rows(0)("Comp_UnderTax") = True Then
             If PrintInvoiceLanguageWithOutTDS = 1 Then
                 If PrintInvoice = 1 Then
                     rptDocument.Load("Rpt\AutoRepair\DetailsOfInvoice.rpt")
@@ -400,25 +400,25 @@ Partial Public Class PrintCrystalReport
 
         Try
             rptDocument.VerifyDatabase()
-            rptDocument.SetDataSource(dtInnotone)
+            rptDocument.SetDataSource(dtInvoiceInformation)
         Catch ex As Exception
 
-            rptDocument.SetDataSource(dtInnotone)
+            rptDocument.SetDataSource(dtInvoiceInformation)
         End Try
 
 
-        If dtInnotone.Rows.Count > 0 Then
-            If dtInnotone.Rows(0)("Tax_Number").Equals(DBNull.Value) = True OrElse dtInnotone.Rows(0)("Tax_Number") = "" Then
+        If dtInvoiceInformation.Rows.Count > 0 Then
+            If dtInvoiceInformation.Rows(0)("Tax_Number").Equals(DBNull.Value) = True OrElse dtInvoiceInformation.Rows(0)("Tax_Number") = "" Then
                 rptDocument.SetParameterValue("TaxNumber", " ")
             Else
                 If PrintInvoiceLanguageWithOutTDS = 1 Then
-                    rptDocument.SetParameterValue("TaxNumber", "Tax Number :" & dtInnotone.Rows(0)("Tax_Number"))
+                    rptDocument.SetParameterValue("TaxNumber", "Tax Number :" & dtInvoiceInformation.Rows(0)("Tax_Number"))
                 Else
-                    rptDocument.SetParameterValue("TaxNumber", dtInnotone.Rows(0)("Tax_Number") & " : الرقم الضريبي")
+                    rptDocument.SetParameterValue("TaxNumber", dtInvoiceInformation.Rows(0)("Tax_Number") & " : الرقم الضريبي")
                 End If
 
             End If
-            If dtInnotone.Rows(0)("Order_Type_No") = OrderType.Delivery Then
+            If dtInvoiceInformation.Rows(0)("Order_Type_No") = OrderType.Delivery Then
 
 
                 rptDocument.SetParameterValue("DeliveryValue", DeliveryValueInGeneral)
@@ -443,6 +443,6 @@ Partial Public Class PrintCrystalReport
         rptDocument.Close()
         rptDocument.Dispose()
         GC.Collect()
-        dtInnotone.Dispose()
+        dtInvoiceInformation.Dispose()
     End Sub
 End Class
