@@ -729,33 +729,33 @@ Public Class Invoice
             ' the table passed on to the save but add nothing to TPrice.
             If dtInformation.Rows(i)("IsReplP1P2") = False Then
 
-                Dim OfferQ1 As Double = 0
-                Dim Qty0 As Double = 0
+                Dim offerBundles As Double = 0
+                Dim leftoverQty As Double = 0
                 If Val(dtInformation.Rows(i)("OfferQty").ToString()) > 0 Then
-                    ' Fix truncates, so OfferQ1 is the number of whole offer bundles and Qty0 is
+                    ' Fix truncates, so offerBundles is the number of whole offer bundles and leftoverQty is
                     ' the units left at the normal price. Example: Quantity 7 with OfferQty 3
-                    ' gives OfferQ1 = 2 and Qty0 = 1. Quantity 2 gives 0 bundles and 2 leftover
+                    ' gives offerBundles = 2 and leftoverQty = 1. Quantity 2 gives 0 bundles and 2 leftover
                     ' units.
-                    OfferQ1 = Fix(Val(dtInformation.Rows(i)("Quantity")) / Val(dtInformation.Rows(i)("OfferQty")))
-                    Qty0 = Val(dtInformation.Rows(i)("Quantity")) - OfferQ1 * Val(dtInformation.Rows(i)("OfferQty"))
+                    offerBundles = Fix(Val(dtInformation.Rows(i)("Quantity")) / Val(dtInformation.Rows(i)("OfferQty")))
+                    leftoverQty = Val(dtInformation.Rows(i)("Quantity")) - offerBundles * Val(dtInformation.Rows(i)("OfferQty"))
                 Else
-                    OfferQ1 = 0
-                    Qty0 = Val(dtInformation.Rows(i)("Quantity"))
+                    offerBundles = 0
+                    leftoverQty = Val(dtInformation.Rows(i)("Quantity"))
                 End If
 
                 ' Bundles are charged at OfferPrice each, and this runs before the try block. If
                 ' the try block throws, the bundle price is still in TPrice for that row but
                 ' nothing else from it is.
-                If OfferQ1 > 0 Then
-                    TPrice = TPrice + (Val(dtInformation.Rows(i)("OfferPrice")) * OfferQ1)
+                If offerBundles > 0 Then
+                    TPrice = TPrice + (Val(dtInformation.Rows(i)("OfferPrice")) * offerBundles)
                 End If
                 Try
                     ' With at least one full offer bundle, tax on the leftover units is worked out
                     ' from the Tax column, as in Update_SalveInv. Below one bundle TaxV is added.
-                    If Val(dtInformation.Rows(i)("OfferQty").ToString()) > 0 And OfferQ1 > 0 Then
-                        TPrice = TPrice + (Val(dtInformation.Rows(i)("SalePrice")) * Qty0 + Val(dtInformation.Rows(i)("ServicesV")) - Val(dtInformation.Rows(i)("DiscountV")) + (Qty0 * Val(dtInformation.Rows(i)("SalePrice"))) * dtInformation.Rows(i)("Tax"))
+                    If Val(dtInformation.Rows(i)("OfferQty").ToString()) > 0 And offerBundles > 0 Then
+                        TPrice = TPrice + (Val(dtInformation.Rows(i)("SalePrice")) * leftoverQty + Val(dtInformation.Rows(i)("ServicesV")) - Val(dtInformation.Rows(i)("DiscountV")) + (leftoverQty * Val(dtInformation.Rows(i)("SalePrice"))) * dtInformation.Rows(i)("Tax"))
                     Else
-                        TPrice = TPrice + (Val(dtInformation.Rows(i)("SalePrice")) * Qty0 + Val(dtInformation.Rows(i)("TaxV")) + Val(dtInformation.Rows(i)("ServicesV")) - Val(dtInformation.Rows(i)("DiscountV")))
+                        TPrice = TPrice + (Val(dtInformation.Rows(i)("SalePrice")) * leftoverQty + Val(dtInformation.Rows(i)("TaxV")) + Val(dtInformation.Rows(i)("ServicesV")) - Val(dtInformation.Rows(i)("DiscountV")))
                     End If
 
                 Catch ex As Exception
@@ -1252,35 +1252,35 @@ Public Class Invoice
         For i = 0 To dtInformation.Rows.Count - 1
             ' The total is built the same way as in AddNew_SalveInvTemp.
             If dtInformation.Rows(i)("IsReplP1P2") = False Then
-                Dim OfferQ1 As Double = 0
-                Dim Qty0 As Double = 0
+                Dim offerBundles As Double = 0
+                Dim leftoverQty As Double = 0
                 If Val(dtInformation.Rows(i)("OfferQty").ToString()) > 0 Then
-                    OfferQ1 = Fix(Val(dtInformation.Rows(i)("Quantity")) / Val(dtInformation.Rows(i)("OfferQty")))
-                    Qty0 = Val(dtInformation.Rows(i)("Quantity")) - OfferQ1 * Val(dtInformation.Rows(i)("OfferQty"))
+                    offerBundles = Fix(Val(dtInformation.Rows(i)("Quantity")) / Val(dtInformation.Rows(i)("OfferQty")))
+                    leftoverQty = Val(dtInformation.Rows(i)("Quantity")) - offerBundles * Val(dtInformation.Rows(i)("OfferQty"))
                 Else
-                    OfferQ1 = 0
-                    Qty0 = Val(dtInformation.Rows(i)("Quantity"))
+                    offerBundles = 0
+                    leftoverQty = Val(dtInformation.Rows(i)("Quantity"))
                 End If
 
-                If OfferQ1 > 0 Then
-                    TPrice = TPrice + (Val(dtInformation.Rows(i)("OfferPrice")) * OfferQ1)
+                If offerBundles > 0 Then
+                    TPrice = TPrice + (Val(dtInformation.Rows(i)("OfferPrice")) * offerBundles)
                 End If
                 Try
-                    If Val(dtInformation.Rows(i)("OfferQty").ToString()) > 0 And OfferQ1 > 0 Then
+                    If Val(dtInformation.Rows(i)("OfferQty").ToString()) > 0 And offerBundles > 0 Then
 
                         ' When at least one full offer bundle is present, tax on the leftover
                         ' units is worked out here instead of being taken from TaxV. It is
                         ' leftover quantity times SalePrice times the Tax column. Example:
                         ' Quantity 7, OfferQty 3, SalePrice 2 and Tax 0.15 give 2 bundles, 1
                         ' leftover unit and 0.3 tax.
-                        Dim taxWhenOfferAndSlidingScale As Double = (Qty0 * Val(dtInformation.Rows(i)("SalePrice"))) * dtInformation.Rows(i)("Tax")
+                        Dim taxWhenOfferAndSlidingScale As Double = (leftoverQty * Val(dtInformation.Rows(i)("SalePrice"))) * dtInformation.Rows(i)("Tax")
                         If Company.bCompUnderTaxStatuse() = True Then
-                            TPrice = TPrice + (Val(dtInformation.Rows(i)("SalePrice")) * Qty0 + Val(dtInformation.Rows(i)("ServicesV")) - Val(dtInformation.Rows(i)("DiscountV")) + taxWhenOfferAndSlidingScale)
+                            TPrice = TPrice + (Val(dtInformation.Rows(i)("SalePrice")) * leftoverQty + Val(dtInformation.Rows(i)("ServicesV")) - Val(dtInformation.Rows(i)("DiscountV")) + taxWhenOfferAndSlidingScale)
                         Else
-                            TPrice = TPrice + (Val(dtInformation.Rows(i)("SalePrice")) * Qty0 + Val(dtInformation.Rows(i)("ServicesV")) - Val(dtInformation.Rows(i)("DiscountV")) + taxWhenOfferAndSlidingScale)
+                            TPrice = TPrice + (Val(dtInformation.Rows(i)("SalePrice")) * leftoverQty + Val(dtInformation.Rows(i)("ServicesV")) - Val(dtInformation.Rows(i)("DiscountV")) + taxWhenOfferAndSlidingScale)
                         End If
                     Else
-                        TPrice = TPrice + (Val(dtInformation.Rows(i)("SalePrice")) * Qty0 + Val(dtInformation.Rows(i)("TaxV")) + Val(dtInformation.Rows(i)("ServicesV")) - Val(dtInformation.Rows(i)("DiscountV")))
+                        TPrice = TPrice + (Val(dtInformation.Rows(i)("SalePrice")) * leftoverQty + Val(dtInformation.Rows(i)("TaxV")) + Val(dtInformation.Rows(i)("ServicesV")) - Val(dtInformation.Rows(i)("DiscountV")))
 
 
                     End If
