@@ -256,12 +256,12 @@ Partial Public Class PrintCrystalReport
                             Catch ex As Exception
                                 Dim kitchenFound As Boolean = False
                                 Try
-                                    Dim prononame As String = dtSetting.Rows(i).Item("PrinterNameTex")
+                                    Dim settingPrinterName As String = dtSetting.Rows(i).Item("PrinterNameTex")
 
                                     Dim pr As System.Management.ManagementObject
                                     Dim prs As System.Management.ManagementObjectCollection
                                     Dim prq As System.Management.ManagementObjectSearcher
-                                    prq = New System.Management.ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & Replace(Replace(prononame, "\", "\\"), "'", "\'") & "%'")
+                                    prq = New System.Management.ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & Replace(Replace(settingPrinterName, "\", "\\"), "'", "\'") & "%'")
                                     prs = prq.Get()
                                     For Each pr In prs
                                         rptPrinterDocument.PrintOptions.PrinterName = pr("name")
@@ -442,12 +442,12 @@ Partial Public Class PrintCrystalReport
                                 rptPrinterDocument.PrintOptions.PrinterName = dtSetting.Rows(i).Item("PrinterNameTex")
                             Catch ex As Exception
                                 Try
-                                    Dim prononame As String = dtSetting.Rows(i).Item("PrinterNameTex")
+                                    Dim settingPrinterName As String = dtSetting.Rows(i).Item("PrinterNameTex")
 
                                     Dim pr As System.Management.ManagementObject
                                     Dim prs As System.Management.ManagementObjectCollection
                                     Dim prq As System.Management.ManagementObjectSearcher
-                                    prq = New System.Management.ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & Replace(Replace(prononame, "\", "\\"), "'", "\'") & "%'")
+                                    prq = New System.Management.ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & Replace(Replace(settingPrinterName, "\", "\\"), "'", "\'") & "%'")
                                     prs = prq.Get()
                                     For Each pr In prs
                                         rptPrinterDocument.PrintOptions.PrinterName = pr("name")
@@ -628,12 +628,12 @@ Partial Public Class PrintCrystalReport
                                 rptPrinterDocument.PrintOptions.PrinterName = dtSetting.Rows(i).Item("PrinterNameTex")
                             Catch ex As Exception
                                 Try
-                                    Dim prononame As String = dtSetting.Rows(i).Item("PrinterNameTex")
+                                    Dim settingPrinterName As String = dtSetting.Rows(i).Item("PrinterNameTex")
 
                                     Dim pr As System.Management.ManagementObject
                                     Dim prs As System.Management.ManagementObjectCollection
                                     Dim prq As System.Management.ManagementObjectSearcher
-                                    prq = New System.Management.ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & Replace(Replace(prononame, "\", "\\"), "'", "\'") & "%'")
+                                    prq = New System.Management.ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & Replace(Replace(settingPrinterName, "\", "\\"), "'", "\'") & "%'")
                                     prs = prq.Get()
                                     For Each pr In prs
                                         rptPrinterDocument.PrintOptions.PrinterName = pr("name")
