@@ -264,14 +264,14 @@ Partial Public Class PrintCrystalReport
                             Dim intj As Integer = 0
                             Dim ReportHoldFac = New CrystalDecisions.CrystalReports.Engine.ReportDocument()
                             Dim ReportHoldFacFirst As CrystalDecisions.CrystalReports.Engine.ReportDocument = ReportHoldFac
-                            Dim CrystalNewOrderfac As New HoldCrystalReports
-                            Dim CryAddOrderArabicfac As New HoldCrystalReportsArabic
-                            Dim cryDeleteOrderfac As New HoldCrystalReportsWithCustomerName
+                            Dim holdReport As New HoldCrystalReports
+                            Dim holdReportArabic As New HoldCrystalReportsArabic
+                            Dim holdReportWithCustomerName As New HoldCrystalReportsWithCustomerName
                             Try
                             If nR_ID = -1 Then
                                 If PrintHoldLanguage = 1 Then
-                                    CrystalNewOrderfac.SetDataSource(dtHold)
-                                    ReportHoldFac = CrystalNewOrderfac
+                                    holdReport.SetDataSource(dtHold)
+                                    ReportHoldFac = holdReport
                                     ReportHoldFac.DataDefinition.FormulaFields("lblThash").Text = "'" & ChangeReports("lblThash") & "'"
                                     ReportHoldFac.DataDefinition.FormulaFields("lblRequestTime").Text = "'" & ChangeReports("lblRequestTime") & "'"
                                     ReportHoldFac.DataDefinition.FormulaFields("lblDescr").Text = "'" & ChangeReports("lblDescr") & "'"
@@ -281,13 +281,13 @@ Partial Public Class PrintCrystalReport
                                 Else
                                     ' The Arabic per-printer ticket gets no TypePrice formula,
                                     ' unlike the single-printer Arabic ticket.
-                                    CryAddOrderArabicfac.SetDataSource(dtHold)
-                                    ReportHoldFac = CryAddOrderArabicfac
+                                    holdReportArabic.SetDataSource(dtHold)
+                                    ReportHoldFac = holdReportArabic
                                 End If
                             Else
 
-                                cryDeleteOrderfac.SetDataSource(dtHold)
-                                ReportHoldFac = cryDeleteOrderfac
+                                holdReportWithCustomerName.SetDataSource(dtHold)
+                                ReportHoldFac = holdReportWithCustomerName
 
                                 ReportHoldFac.DataDefinition.FormulaFields("lblRequestTime").Text = "'" & ChangeReports("lblRequestTime") & "'"
                                 ReportHoldFac.DataDefinition.FormulaFields("lblDescr").Text = "'" & ChangeReports("lblDescr") & "'"
@@ -366,12 +366,12 @@ Partial Public Class PrintCrystalReport
                             Finally
                                 ReportHoldFacFirst.Close()
                                 ReportHoldFacFirst.Dispose()
-                                CrystalNewOrderfac.Close()
-                                CrystalNewOrderfac.Dispose()
-                                CryAddOrderArabicfac.Close()
-                                CryAddOrderArabicfac.Dispose()
-                                cryDeleteOrderfac.Close()
-                                cryDeleteOrderfac.Dispose()
+                                holdReport.Close()
+                                holdReport.Dispose()
+                                holdReportArabic.Close()
+                                holdReportArabic.Dispose()
+                                holdReportWithCustomerName.Close()
+                                holdReportWithCustomerName.Dispose()
                             End Try
                             GC.Collect()
                             dtHold.Dispose()
@@ -476,13 +476,13 @@ Partial Public Class PrintCrystalReport
 
                             Dim intk As Integer = 0
                             Dim ReportHoldFac = New CrystalDecisions.CrystalReports.Engine.ReportDocument()
-                            Dim CrystalNewOrderfac As New HoldCrystalReports
-                            Dim CryAddOrderArabicfac As New HoldCrystalReportsArabic
-                            Dim cryDeleteOrderfac As New HoldCrystalReportsWithCustomerName
+                            Dim holdReport As New HoldCrystalReports
+                            Dim holdReportArabic As New HoldCrystalReportsArabic
+                            Dim holdReportWithCustomerName As New HoldCrystalReportsWithCustomerName
                             If nR_ID = -1 Then
                                 If PrintHoldLanguage = 1 Then
-                                    CrystalNewOrderfac.SetDataSource(dtHold)
-                                    ReportHoldFac = CrystalNewOrderfac
+                                    holdReport.SetDataSource(dtHold)
+                                    ReportHoldFac = holdReport
                                     ReportHoldFac.DataDefinition.FormulaFields("lblThash").Text = "'" & ChangeReports("lblThash") & "'"
                                     ReportHoldFac.DataDefinition.FormulaFields("lblRequestTime").Text = "'" & ChangeReports("lblRequestTime") & "'"
                                     ReportHoldFac.DataDefinition.FormulaFields("lblDescr").Text = "'" & ChangeReports("lblDescr") & "'"
@@ -490,13 +490,13 @@ Partial Public Class PrintCrystalReport
                                     ReportHoldFac.DataDefinition.FormulaFields("lblallcopyrightsreserved").Text = "'" & ChangeReports("lblallcopyrightsreserved") & "'"
 
                                 Else
-                                    CryAddOrderArabicfac.SetDataSource(dtHold)
-                                    ReportHoldFac = CryAddOrderArabicfac
+                                    holdReportArabic.SetDataSource(dtHold)
+                                    ReportHoldFac = holdReportArabic
                                 End If
                             Else
 
-                                cryDeleteOrderfac.SetDataSource(dtHold)
-                                ReportHoldFac = cryDeleteOrderfac
+                                holdReportWithCustomerName.SetDataSource(dtHold)
+                                ReportHoldFac = holdReportWithCustomerName
                                 ReportHoldFac.DataDefinition.FormulaFields("lblRequestTime").Text = "'" & ChangeReports("lblRequestTime") & "'"
                                 ReportHoldFac.DataDefinition.FormulaFields("lblDescr").Text = "'" & ChangeReports("lblDescr") & "'"
                                 ReportHoldFac.DataDefinition.FormulaFields("lblQty").Text = "'" & ChangeReports("lblQty") & "'"
@@ -640,13 +640,13 @@ Partial Public Class PrintCrystalReport
 
                             Dim intk As Integer = 0
                             Dim ReportHoldFac = New CrystalDecisions.CrystalReports.Engine.ReportDocument()
-                            Dim CrystalNewOrderfac As New HoldCrystalReports
-                            Dim CryAddOrderArabicfac As New HoldCrystalReportsArabic
-                            Dim cryDeleteOrderfac As New HoldCrystalReportsWithCustomerName
+                            Dim holdReport As New HoldCrystalReports
+                            Dim holdReportArabic As New HoldCrystalReportsArabic
+                            Dim holdReportWithCustomerName As New HoldCrystalReportsWithCustomerName
                             If nR_ID = -1 Then
                                 If PrintHoldLanguage = 1 Then
-                                    CrystalNewOrderfac.SetDataSource(dtHold)
-                                    ReportHoldFac = CrystalNewOrderfac
+                                    holdReport.SetDataSource(dtHold)
+                                    ReportHoldFac = holdReport
                                     ReportHoldFac.DataDefinition.FormulaFields("lblThash").Text = "'" & ChangeReports("lblThash") & "'"
                                     ReportHoldFac.DataDefinition.FormulaFields("lblRequestTime").Text = "'" & ChangeReports("lblRequestTime") & "'"
                                     ReportHoldFac.DataDefinition.FormulaFields("lblDescr").Text = "'" & ChangeReports("lblDescr") & "'"
@@ -654,13 +654,13 @@ Partial Public Class PrintCrystalReport
                                     ReportHoldFac.DataDefinition.FormulaFields("lblallcopyrightsreserved").Text = "'" & ChangeReports("lblallcopyrightsreserved") & "'"
 
                                 Else
-                                    CryAddOrderArabicfac.SetDataSource(dtHold)
-                                    ReportHoldFac = CryAddOrderArabicfac
+                                    holdReportArabic.SetDataSource(dtHold)
+                                    ReportHoldFac = holdReportArabic
                                 End If
                             Else
 
-                                cryDeleteOrderfac.SetDataSource(dtHold)
-                                ReportHoldFac = cryDeleteOrderfac
+                                holdReportWithCustomerName.SetDataSource(dtHold)
+                                ReportHoldFac = holdReportWithCustomerName
                                 ReportHoldFac.DataDefinition.FormulaFields("lblRequestTime").Text = "'" & ChangeReports("lblRequestTime") & "'"
                                 ReportHoldFac.DataDefinition.FormulaFields("lblDescr").Text = "'" & ChangeReports("lblDescr") & "'"
                                 ReportHoldFac.DataDefinition.FormulaFields("lblQty").Text = "'" & ChangeReports("lblQty") & "'"
