@@ -422,10 +422,10 @@ Public Class MasterWastedAndSample
     ''' </summary>
     Public Shared Sub AddNew_SalveInv(ByRef dtInformation As DataTable, MaterType As Integer, iPrint_copy As Integer, ipoint_No As Integer, _
                                            iCompany_No As Integer, iBranch_No As Integer, iStore_No As Integer, iCustomer_No As Integer)
-        Dim BArchData = New POSDataAccess.ChangeQuantityDataAcces
+        Dim quantityData = New POSDataAccess.ChangeQuantityDataAcces
 
         ' Stock is reduced for all rows before the voucher number is taken.
-        BArchData.ReducingQuantityOfProduct(dtInformation, iBranch_No, PrintCrystalReport.r_BranchID, PrintCrystalReport.r_CompID)
+        quantityData.ReducingQuantityOfProduct(dtInformation, iBranch_No, PrintCrystalReport.r_BranchID, PrintCrystalReport.r_CompID)
         ' The next number is the highest one for this MaterType plus one. For example, 17 becomes
         ' 18.
         Dim Master_No As Integer = GetMaxMaster_NoForWS(MaterType)
