@@ -29,11 +29,11 @@ Public Class MasterStaffMeals
     End Function
     Public Shared Function AddNew_SalveInv(ByRef dtInformation As DataTable, UserID As Integer, iPrint_copy As Integer, ipoint_No As Integer, _
                                            iCompany_No As Integer, iBranch_No As Integer, iStore_No As Integer, iCustomer_No As Integer) As Boolean
-        Dim BArchData As New POSDataAccess.ChangeQuantityDataAcces
+        Dim quantityData As New POSDataAccess.ChangeQuantityDataAcces
 
         ' Stock is reduced for every row before the master number is taken or any voucher record
         ' is written.
-        BArchData.ReducingQuantityOfProduct(dtInformation, iBranch_No, PrintCrystalReport.r_BranchID, PrintCrystalReport.r_CompID)
+        quantityData.ReducingQuantityOfProduct(dtInformation, iBranch_No, PrintCrystalReport.r_BranchID, PrintCrystalReport.r_CompID)
         ' The new number is the highest one found for UserID plus one. For example, 41 becomes 42.
         Dim Master_No As Integer = GetMaxMaster_NoForMS(UserID)
         Master_No = Master_No + 1
