@@ -42,7 +42,7 @@ Public Class Frm_Update
 
     End Sub
     Private Sub DownloadUpdateFromServer()
-        Dim Cvalue As String = ""
+        Dim currentVersion As String = ""
         Dim lang As String
         Dim sr As New StreamReader(Directory.GetCurrentDirectory & "\LoginLanguage.txt")
         lang = sr.ReadLine()
@@ -81,11 +81,11 @@ Public Class Frm_Update
             Exit Sub
         End Try
 
-        Dim SR10 As System.IO.StreamReader = My.Computer.FileSystem.OpenTextFileReader(Directory.GetCurrentDirectory & "\Version.txt")
+        Dim versionReader As System.IO.StreamReader = My.Computer.FileSystem.OpenTextFileReader(Directory.GetCurrentDirectory & "\Version.txt")
 
-        Cvalue = SR10.ReadLine
-        SR10.Close()
-        If Val(Cvalue) = Val(WebString) Then
+        currentVersion = versionReader.ReadLine
+        versionReader.Close()
+        If Val(currentVersion) = Val(WebString) Then
             Close()
             Process.Start(Directory.GetCurrentDirectory & "\QuaneTec.exe")
 
@@ -106,7 +106,7 @@ Public Class Frm_Update
                 i1 = i1 + 1
             Loop Until i1 > 5
 
-            Dim SR22 As System.IO.StreamWriter
+            Dim versionWriter As System.IO.StreamWriter
 
             Dim runtimeUpTo As String = ""
             runtimeUpTo = "RuntimeUpTo" & DateTime.Now.ToString("dd-MM-yyyy") & "-" & Date.Now.Hour & "-" & Date.Now.Minute & "-" & Date.Now.Second
@@ -133,15 +133,15 @@ Public Class Frm_Update
                 i2 = i2 + 1
             Loop Until i2 > 15
 
-            Dim Path2221 As String = Decrypt(Infos(4))
-            Dim checkCredential2 As New NetworkCredential(Decrypt(Infos(2)), Decrypt(Infos(3)))
+            Dim serverFolder As String = Decrypt(Infos(4))
+            Dim serverCredential As New NetworkCredential(Decrypt(Infos(2)), Decrypt(Infos(3)))
             Dim FileName As String = ""
 
             Try
 
-                Dim serverRequest1 As FtpWebRequest = FtpWebRequest.Create(Path2221)
+                Dim serverRequest1 As FtpWebRequest = FtpWebRequest.Create(serverFolder)
                 serverRequest1.Method = WebRequestMethods.Ftp.ListDirectory
-                serverRequest1.Credentials = checkCredential2
+                serverRequest1.Credentials = serverCredential
                 Try
                     Using serverResponse4 As FtpWebResponse = serverRequest1.GetResponse()
                         Using stream1 As Stream = serverResponse4.GetResponseStream
@@ -160,7 +160,7 @@ Public Class Frm_Update
 
                                         ServicePointManager.Expect100Continue = False
 
-                                        My.Computer.Network.DownloadFile(Path2221 + FileName, PathDownload + "\" + FileName, Decrypt(Infos(2)), Decrypt(Infos(3)))
+                                        My.Computer.Network.DownloadFile(serverFolder + FileName, PathDownload + "\" + FileName, Decrypt(Infos(2)), Decrypt(Infos(3)))
                                         My.Computer.FileSystem.RenameFile(PathDownload + "\" + FileName, "Debug.rar")
                                         Unrar.UnRar(PathDownload + "\", PathDownload + "\Debug.rar")
                                         SqlFile = line
@@ -170,7 +170,7 @@ Public Class Frm_Update
 
                                         ServicePointManager.Expect100Continue = False
 
-                                        My.Computer.Network.DownloadFile(Path2221 + SqlFile, PathDownload + "\" + SqlFile, Decrypt(Infos(2)), Decrypt(Infos(3)))
+                                        My.Computer.Network.DownloadFile(serverFolder + SqlFile, PathDownload + "\" + SqlFile, Decrypt(Infos(2)), Decrypt(Infos(3)))
                                     End If
 
                                 Loop
@@ -200,12 +200,12 @@ Public Class Frm_Update
                 If FileName.Contains(".rar") Then
 
 
-                    Dim x = FileName.IndexOf(".")
+                    Dim dotIndex = FileName.IndexOf(".")
 
-                    My.Computer.FileSystem.CopyDirectory(PathDownload + "\" + FileName.Substring(0, x), Directory.GetCurrentDirectory, FileIO.UIOption.OnlyErrorDialogs, FileIO.UICancelOption.ThrowException)
+                    My.Computer.FileSystem.CopyDirectory(PathDownload + "\" + FileName.Substring(0, dotIndex), Directory.GetCurrentDirectory, FileIO.UIOption.OnlyErrorDialogs, FileIO.UICancelOption.ThrowException)
 
                     Try
-                        Dim SourceFilePath() As String = Directory.GetFiles(PathDownload + "\" + FileName.Substring(0, x))
+                        Dim SourceFilePath() As String = Directory.GetFiles(PathDownload + "\" + FileName.Substring(0, dotIndex))
                         For Each sourcefile As String In SourceFilePath
                             Dim fileName1 As String = Path.GetFileName(sourcefile)
                             Dim destinationFile As String = Path.Combine(Directory.GetCurrentDirectory(), fileName1)
@@ -252,17 +252,17 @@ Public Class Frm_Update
                 Loop Until i5 > 75
                 Thread.Sleep(5000)
 
-                Dim path6 As String = Directory.GetCurrentDirectory & "\Version.txt"
+                Dim versionPath As String = Directory.GetCurrentDirectory & "\Version.txt"
 
 
-                If File.Exists(path6) Then
-                    File.Delete(path6)
+                If File.Exists(versionPath) Then
+                    File.Delete(versionPath)
                 End If
-                File.Create(path6).Dispose()
-                SR22 = New StreamWriter(path6, True)
+                File.Create(versionPath).Dispose()
+                versionWriter = New StreamWriter(versionPath, True)
 
-                SR22.Write(WebString)
-                SR22.Close()
+                versionWriter.Write(WebString)
+                versionWriter.Close()
                 Dim i6 = 76
 
                 Do
@@ -292,16 +292,16 @@ Public Class Frm_Update
         End If
 
 
-        Dim Path11 As String = Directory.GetCurrentDirectory & "\Done.txt"
+        Dim donePath As String = Directory.GetCurrentDirectory & "\Done.txt"
 
 
-        If File.Exists(Path11) Then
-            File.Delete(Path11)
+        If File.Exists(donePath) Then
+            File.Delete(donePath)
         End If
-        File.Create(Path11).Dispose()
-        Dim SR11 As StreamWriter = New StreamWriter(Path11, True)
-        SR11.Write("Done")
-        SR11.Close()
+        File.Create(donePath).Dispose()
+        Dim doneWriter As StreamWriter = New StreamWriter(donePath, True)
+        doneWriter.Write("Done")
+        doneWriter.Close()
         lbl_Update.ForeColor = Color.Green
 
 
@@ -365,10 +365,10 @@ Public Class Frm_Update
                     File.Delete(Path)
 
                 End If
-                Dim SR1 As StreamWriter = New StreamWriter(Path, True)
-                SR1.Write("echo off" & vbCrLf & "sqlcmd -E -S """ & svrName.Replace("""", "") & """ -d """ & dbName.Replace("""", "") & """ -i """ & SqlFile.Replace("""", "") & """" & vbCrLf)
+                Dim batchWriter As StreamWriter = New StreamWriter(Path, True)
+                batchWriter.Write("echo off" & vbCrLf & "sqlcmd -E -S """ & svrName.Replace("""", "") & """ -d """ & dbName.Replace("""", "") & """ -i """ & SqlFile.Replace("""", "") & """" & vbCrLf)
 
-                SR1.Close()
+                batchWriter.Close()
                 Process.Start(Path)
 
             Catch ex As Exception
@@ -378,14 +378,14 @@ Public Class Frm_Update
         End If
     End Sub
     Private Sub CloseFolder()
-        Dim Dir1 As String = Directory.GetCurrentDirectory()
+        Dim runtimeFolder As String = Directory.GetCurrentDirectory()
 
         Dim objShell = CreateObject("shell.application")
 
         '////// Loop throughout all explorer windows
         For Each w As Object In objShell.Windows
 
-            If w.document.folder.self.Path = Dir1 Then
+            If w.document.folder.self.Path = runtimeFolder Then
                 w.Quit()
             End If
         Next
