@@ -56,8 +56,6 @@ Public Class Frm_Update
 
         Try
             Using client As New System.Net.Sockets.TcpClient
-                Dim Ip = Decrypt(Infos(0))
-                Dim port = Decrypt(Infos(1))
                 client.Connect(Decrypt(Infos(0)), CInt(Decrypt(Infos(1))))
             End Using
             Dim WebRequestObject = New System.Net.WebClient()
