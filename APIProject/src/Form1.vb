@@ -17,8 +17,8 @@ Public Class Form1
 
         ' Only the endpoint and key are trimmed; name, email, phone and password are sent exactly
         ' as typed.
-        Dim dt As Object = cls.POSTCustomer(txt_HttpApi.Text.Trim(), txt_api_key.Text.Trim(), txt_FirstName.Text, txt_LastName.Text, txt_Email.Text, txt_PhoneNo.Text, txt_Password.Text)
-        MessageBox.Show(dt.ToString())
+        Dim answer As Object = cls.POSTCustomer(txt_HttpApi.Text.Trim(), txt_api_key.Text.Trim(), txt_FirstName.Text, txt_LastName.Text, txt_Email.Text, txt_PhoneNo.Text, txt_Password.Text)
+        MessageBox.Show(answer.ToString())
 
 
     End Sub
