@@ -14,11 +14,11 @@ Public Class Main
         Dim Authkey As String = ""
         Dim reqbody = ""
         Dim loggedBody As String = ""
-        Dim reqText = New JObject()
+        Dim requestObject = New JObject()
         Dim strRes = ""
         Dim logObj As New LogDTO
         ' Set again just before the post; a failure before that is timed from the start of the call.
-        Dim postBackup As DateTime = DateTime.Now
+        Dim postStartTime As DateTime = DateTime.Now
 
         ' The till id is the first line of pos.txt in the working directory. A missing file, or a
         ' failed settings load, throws before the Try, so nothing is logged.
@@ -47,10 +47,10 @@ Public Class Main
                 Authkey = selectedEndpoint(2).ToString.Split(":")(1).Replace("""", "").Trim
 
                 URI = String.Format("{0}{1}", integrationInfo.BaseURL, endpoint)
-                reqText = FillRequest(integrationEndpoint, data, IntegrationEnum.Dejavoo)
-                reqbody = reqText.ToString
+                requestObject = FillRequest(integrationEndpoint, data, IntegrationEnum.Dejavoo)
+                reqbody = requestObject.ToString
                 ' Only the logged copy is redacted. The body that is posted keeps the real key.
-                loggedBody = RedactAuthKey(reqText)
+                loggedBody = RedactAuthKey(requestObject)
             End If
 
             Dim requestData As String = reqbody
@@ -59,7 +59,7 @@ Public Class Main
             request.Method = "POST"
 
             ' The timer covers writing the body and waiting for the response.
-            postBackup = DateTime.Now
+            postStartTime = DateTime.Now
             Using writer = New StreamWriter(request.GetRequestStream())
                 writer.Write(requestData)
             End Using
@@ -81,8 +81,8 @@ Public Class Main
 
             logObj.Request = loggedBody
             logObj.Response = strRes
-            logObj.ExecutionTime = postBackup
-            logObj.ExecutionDuration = (DateTime.Now() - postBackup).TotalSeconds
+            logObj.ExecutionTime = postStartTime
+            logObj.ExecutionDuration = (DateTime.Now() - postStartTime).TotalSeconds
             ' If ResultCode is missing, this throws, and the Catch writes the entry without a
             ' Status.
             logObj.Status = result.SelectToken("GeneralResponse.ResultCode").ToString
@@ -98,8 +98,8 @@ Public Class Main
             logObj.IntegrationTitle = integrationInfo.Title
             logObj.Request = loggedBody
             logObj.Response = strRes
-            logObj.ExecutionTime = postBackup
-            logObj.ExecutionDuration = (DateTime.Now() - postBackup).TotalSeconds
+            logObj.ExecutionTime = postStartTime
+            logObj.ExecutionDuration = (DateTime.Now() - postStartTime).TotalSeconds
 
             IntegrationDAL.LogRequests(connectionStr, logObj)
             MaxID = IntegrationDAL.GetLastID(connectionStr)
@@ -151,7 +151,7 @@ Public Class Main
                 ' Settings are stored double-encoded, in the same way as links.
                 Dim settings = CType(JsonConvert.DeserializeObject(integrationInfo.Settings), String)
                 Dim settingsItem As JObject = JsonConvert.DeserializeObject(Of JObject)(settings)
-                Dim tnp As String = settingsItem("TPN").ToString
+                Dim tpn As String = settingsItem("TPN").ToString
                 Dim Authkey As String = settingsItem("Auth Key").ToString
                 ' These defaults are written back into the caller's InputDTO.
                 data.PrintReceipt = If(IsNothing(data.PrintReceipt), "No", data.PrintReceipt)
@@ -170,7 +170,7 @@ Public Class Main
                     body.Add("InvoiceNumber", data.InvoiceNumber)
                     body.Add("CaptureSignature", data.CaptureSignature)
                     body.Add("GetExtendedData", data.GetExtendedData)
-                    body.Add("Tpn", tnp)
+                    body.Add("Tpn", tpn)
                     body.Add("SPInProxyTimeout", data.SPInProxyTimeout)
 
                 ElseIf endpoint.ToLower = DejavooTransactionType.Void.ToString.ToLower Then
@@ -182,7 +182,7 @@ Public Class Main
                     body.Add("MerchantNumber", data.MerchantNumber)
                     body.Add("CaptureSignature", data.CaptureSignature)
                     body.Add("GetExtendedData", data.GetExtendedData)
-                    body.Add("Tpn", tnp)
+                    body.Add("Tpn", tpn)
                     body.Add("SPInProxyTimeout", data.SPInProxyTimeout)
 
                 ElseIf endpoint.ToLower = "return" Then
@@ -195,7 +195,7 @@ Public Class Main
                     body.Add("InvoiceNumber", data.InvoiceNumber)
                     body.Add("CaptureSignature", data.CaptureSignature)
                     body.Add("GetExtendedData", data.GetExtendedData)
-                    body.Add("Tpn", tnp)
+                    body.Add("Tpn", tpn)
                     body.Add("SPInProxyTimeout", data.SPInProxyTimeout)
 
                 ElseIf endpoint.ToLower = DejavooTransactionType.TipAdjust.ToString.ToLower Then
@@ -207,7 +207,7 @@ Public Class Main
                     body.Add("ReferenceId", data.ReferenceId)
                     body.Add("MerchantNumber", data.MerchantNumber)
                     body.Add("GetExtendedData", data.GetExtendedData)
-                    body.Add("Tpn", tnp)
+                    body.Add("Tpn", tpn)
                     body.Add("SPInProxyTimeout", data.SPInProxyTimeout)
 
                 ElseIf endpoint.ToLower = DejavooTransactionType.Auth.ToString.ToLower Then
@@ -220,7 +220,7 @@ Public Class Main
                     body.Add("InvoiceNumber", data.InvoiceNumber)
                     body.Add("CaptureSignature", data.CaptureSignature)
                     body.Add("GetExtendedData", data.GetExtendedData)
-                    body.Add("Tpn", tnp)
+                    body.Add("Tpn", tpn)
                     body.Add("SPInProxyTimeout", data.SPInProxyTimeout)
 
                 ElseIf endpoint.ToLower = DejavooTransactionType.Capture.ToString.ToLower Then
@@ -235,7 +235,7 @@ Public Class Main
                     body.Add("InvoiceNumber", data.InvoiceNumber)
                     body.Add("CaptureSignature", data.CaptureSignature)
                     body.Add("GetExtendedData", data.GetExtendedData)
-                    body.Add("Tpn", tnp)
+                    body.Add("Tpn", tpn)
                     body.Add("SPInProxyTimeout", data.SPInProxyTimeout)
 
                 ElseIf endpoint.ToLower = DejavooTransactionType.Status.ToString.ToLower Then
@@ -246,7 +246,7 @@ Public Class Main
                     body.Add("MerchantNumber", data.MerchantNumber)
                     body.Add("CaptureSignature", data.CaptureSignature)
                     body.Add("GetExtendedData", data.GetExtendedData)
-                    body.Add("Tpn", tnp)
+                    body.Add("Tpn", tpn)
                     body.Add("SPInProxyTimeout", data.SPInProxyTimeout)
 
                 ElseIf endpoint.ToLower = DejavooTransactionType.StatusList.ToString.ToLower Then
@@ -254,13 +254,13 @@ Public Class Main
                     body.Add("TransactionFromIndex", data.TransactionFromIndex)
                     body.Add("TransactionToIndex", data.TransactionToIndex)
 
-                    body.Add("Tpn", tnp)
+                    body.Add("Tpn", tpn)
                     body.Add("SPInProxyTimeout", data.SPInProxyTimeout)
 
                 ElseIf endpoint.ToLower = DejavooTransactionType.Settle.ToString.ToLower Then
                     body.Add("ReferenceId", data.ReferenceId)
                     body.Add("GetReceipt", data.GetReceipt)
-                    body.Add("Tpn", tnp)
+                    body.Add("Tpn", tpn)
                     body.Add("SPInProxyTimeout", data.SPInProxyTimeout)
 
                 ElseIf endpoint.ToLower = DejavooTransactionType.AbortTransaction.ToString.ToLower Then
@@ -269,16 +269,16 @@ Public Class Main
 
                 ElseIf endpoint.ToLower = DejavooTransactionType.Printer.ToString.ToLower Then
                     body.Add("Printer", data.Printer)
-                    body.Add("Tpn", tnp)
+                    body.Add("Tpn", tpn)
                     body.Add("SPInProxyTimeout", data.SPInProxyTimeout)
 
                 ElseIf endpoint.ToLower = DejavooTransactionType.GetSignature.ToString.ToLower Then
-                    body.Add("Tpn", tnp)
+                    body.Add("Tpn", tpn)
                     body.Add("SPInProxyTimeout", data.SPInProxyTimeout)
 
                 ElseIf endpoint.ToLower = DejavooTransactionType.Disclaimer.ToString.ToLower Then
                     body.Add("Title", data.Title)
-                    body.Add("Tpn", tnp)
+                    body.Add("Tpn", tpn)
                     body.Add("SPInProxyTimeout", data.SPInProxyTimeout)
 
                 ElseIf endpoint.ToLower = DejavooTransactionType.UserInput.ToString.ToLower Then
@@ -290,7 +290,7 @@ Public Class Main
                     body.Add("MaxLength", data.MaxLength)
                     body.Add("HiddenInput", data.HiddenInput)
                     body.Add("Type", data.Type)
-                    body.Add("Tpn", tnp)
+                    body.Add("Tpn", tpn)
                     ' Both UserInput and UserChoice send a fixed timeout of 50 and ignore
                     ' data.SPInProxyTimeout.
                     body.Add("SPInProxyTimeout", 50)
@@ -299,7 +299,7 @@ Public Class Main
                 ElseIf endpoint.ToLower = DejavooTransactionType.UserChoice.ToString.ToLower Then
                     Dim customFields As Object
                     body.Add("RegisterId", settingsItem("Register Id").ToString)
-                    body.Add("Tpn", tnp)
+                    body.Add("Tpn", tpn)
                     body.Add("Title", data.Title)
                     body.Add("SPInProxyTimeout", 50)
                     body.Add("CustomFields", customFields)
