@@ -35,7 +35,7 @@ Public Class Main
                 ' The links column holds JSON text whose value is itself a JSON string, so it is
                 ' decoded to a String first and then parsed as an array.
                 Dim links = CType(JsonConvert.DeserializeObject(integrationInfo.Links), String)
-                Dim linksItem As JArray = CType(JsonConvert.DeserializeObject(Of JArray)(links), JArray)
+                Dim linksItem As JArray = JsonConvert.DeserializeObject(Of JArray)(links)
                 ' SelectToken throws if more than one link has this Name. ToArray lists the
                 ' matched object's properties in order, so the second must be the endpoint path
                 ' and the third the key.
@@ -53,7 +53,6 @@ Public Class Main
                 loggedBody = RedactAuthKey(requestObject)
             End If
 
-            Dim requestData As String = reqbody
             Dim request As HttpWebRequest = WebRequest.Create(URI)
             request.ContentType = "application/json"
             request.Method = "POST"
@@ -61,7 +60,7 @@ Public Class Main
             ' The timer covers writing the body and waiting for the response.
             postStartTime = DateTime.Now
             Using writer = New StreamWriter(request.GetRequestStream())
-                writer.Write(requestData)
+                writer.Write(reqbody)
             End Using
 
             ' A non-success HTTP status throws here, so strRes stays empty and the error body is
@@ -74,7 +73,7 @@ Public Class Main
             End Using
             httpResponse.Close()
 
-            Dim result As JObject = JObject.Parse(strRes.ToString())
+            Dim result As JObject = JObject.Parse(strRes)
 
 
             logObj.IntegrationTitle = integrationInfo.Title
