@@ -186,7 +186,7 @@ namespace ValroNex
                 // Logs the invoice as posted (IsSale = true). SalesAll and SalesAllInv use the
                 // highest logged InvNo to decide which invoices still need posting. The ID is the
                 // current row count plus one.
-                var x = new Tbl_TransSale
+                var transSale = new Tbl_TransSale
                 {
                     ID = DBPOS.Tbl_TransSales.Count() + 1,
                     BranchID = BranchNo,
@@ -197,7 +197,7 @@ namespace ValroNex
                     TranNumber = (double)Setting.Vtinv
                 };
                 
-                DBPOS.Tbl_TransSales.InsertOnSubmit(x);
+                DBPOS.Tbl_TransSales.InsertOnSubmit(transSale);
                 // The ledger rows are submitted before the POS log row, on a different context.
                 // The two writes do not share a transaction.
                 DBAcc.SubmitChanges();
@@ -220,10 +220,10 @@ namespace ValroNex
             // 2 at price 10, Discount_Per 0.1, Tax_Per 0.16 and Service_Per 0 gives 20 × 0.9 ×
             // 1.16 = 20.88.
             var Total = Math.Round((double)SlaveInvs.Sum(SlaveInv => SlaveInv.Qty * SlaveInv.Sell_Price* (1 - SlaveInv.Discount_Per)* (1 + SlaveInv.Tax_Per)* (1 + SlaveInv.Service_Per)),3);
-            // Despite its name, this holds the discount amount: 2 × 10 × 0.1 = 2 in the example.
-            var TotalTax = Math.Round((double)SlaveInvs.Sum(SlaveInv => SlaveInv.Qty * SlaveInv.Sell_Price * SlaveInv.Discount_Per),3);
+            // The discount amount: 2 × 10 × 0.1 = 2 in the example.
+            var TotalDiscount = Math.Round((double)SlaveInvs.Sum(SlaveInv => SlaveInv.Qty * SlaveInv.Sell_Price * SlaveInv.Discount_Per),3);
             // Net amount after discount: 20 − 2 = 18.
-            var SumTaxT = Math.Round((double)SlaveInvs.Sum(SlaveInv => SlaveInv.Qty * SlaveInv.Sell_Price),3) - TotalTax;
+            var SumTaxT = Math.Round((double)SlaveInvs.Sum(SlaveInv => SlaveInv.Qty * SlaveInv.Sell_Price),3) - TotalDiscount;
 
             if (Setting != null)
             {
@@ -318,7 +318,7 @@ namespace ValroNex
                 Acc2.BranchID = BranchID;
                 DBAcc.Acc_Tran_days.InsertOnSubmit(Acc2);
 
-                var x = new Tbl_TransSale
+                var transSale = new Tbl_TransSale
                 {
                     ID = DBPOS.Tbl_TransSales.Count() + 1,
                     BranchID = BranchNo,
@@ -330,7 +330,7 @@ namespace ValroNex
                 };
                 
 
-                DBPOS.Tbl_TransSales.InsertOnSubmit(x);
+                DBPOS.Tbl_TransSales.InsertOnSubmit(transSale);
                 DBAcc.SubmitChanges();
                 DBPOS.SubmitChanges();
 
@@ -452,7 +452,7 @@ namespace ValroNex
                     Acc2.UserName = "POS Trans";
                     DBAcc.Acc_Tran_days.InsertOnSubmit(Acc2);
 
-                    var x = new Tbl_PurchaseTran
+                    var purchaseTran = new Tbl_PurchaseTran
                     {
                         Vo_no = _VoucherNo,
                         VtP = Setting.VtP,
@@ -460,7 +460,7 @@ namespace ValroNex
                     };
                     
 
-                    DBPOS.Tbl_PurchaseTrans.InsertOnSubmit(x);
+                    DBPOS.Tbl_PurchaseTrans.InsertOnSubmit(purchaseTran);
                     // The POS mapping row is submitted before the ledger lines, on a separate
                     // context.
                     DBPOS.SubmitChanges();
@@ -618,7 +618,7 @@ namespace ValroNex
         /// </summary>
         public List<MasterInvoice> SalesAll(int BranchNo,DateTime ToDate)
         {
-            int? MaxInvNo = DBPOS.Tbl_TransSales.Where(xx => xx.BranchID == BranchNo && xx.IsSale == true).Max(Y => Y.InvNo);
+            int? MaxInvNo = DBPOS.Tbl_TransSales.Where(posted => posted.BranchID == BranchNo && posted.IsSale == true).Max(Y => Y.InvNo);
             if (MaxInvNo == null)
             {
                 MaxInvNo = 0;
@@ -635,7 +635,7 @@ namespace ValroNex
         /// </summary>
         public List<MasterInvoice> SalesAllInv(int BranchNo)
         {
-            int? MaxInvNo = DBPOS.Tbl_TransSales.Where(xx => xx.BranchID == BranchNo && xx.IsSale == true).Max(Y => Y.InvNo);
+            int? MaxInvNo = DBPOS.Tbl_TransSales.Where(posted => posted.BranchID == BranchNo && posted.IsSale == true).Max(Y => Y.InvNo);
             if (MaxInvNo == null)
             {
                 MaxInvNo = 0;
@@ -651,7 +651,7 @@ namespace ValroNex
         /// </summary>
         public List<MasterReturnsProduct> RSalesAll(int BranchNo)
         {
-            int? MaxInvNo = DBPOS.Tbl_TransSales.Where(xx => xx.BranchID == BranchNo && xx.IsSale == false).Max(Y => Y.InvNo);
+            int? MaxInvNo = DBPOS.Tbl_TransSales.Where(posted => posted.BranchID == BranchNo && posted.IsSale == false).Max(Y => Y.InvNo);
             if (MaxInvNo == null)
             {
                 MaxInvNo = 0;
@@ -897,16 +897,16 @@ namespace ValroNex
 
 
 
-            var Acc1 = DBAcc.Acc_Tran_days.Where(R => R.Vo_no == InvoiceNo && R.VoutcherTypeNo == Setting.VtP).ToList();
-            if (Acc1.Where(R => R.AccountDetailNO == Setting.PurchaseAccount.ToString()).FirstOrDefault().Debt != Debit1)
+            var voucherRows = DBAcc.Acc_Tran_days.Where(R => R.Vo_no == InvoiceNo && R.VoutcherTypeNo == Setting.VtP).ToList();
+            if (voucherRows.Where(R => R.AccountDetailNO == Setting.PurchaseAccount.ToString()).FirstOrDefault().Debt != Debit1)
                 return false;
-            if (Acc1.Where(R => R.AccountDetailNO != Setting.Tax0.ToString() && R.AccountDetailNO != Setting.PurchaseAccount.ToString()).FirstOrDefault().Credit != Credit1)
+            if (voucherRows.Where(R => R.AccountDetailNO != Setting.Tax0.ToString() && R.AccountDetailNO != Setting.PurchaseAccount.ToString()).FirstOrDefault().Credit != Credit1)
                 return false;
             else
             {
                 if (Invoice.Tax_free_Card_No == "0")
                 {
-                    if (Acc1.Where(R => R.AccountDetailNO == Setting.Tax0.ToString()).FirstOrDefault().Debt != Tax)
+                    if (voucherRows.Where(R => R.AccountDetailNO == Setting.Tax0.ToString()).FirstOrDefault().Debt != Tax)
                         return false;
                     else
                         return true;
