@@ -54,7 +54,7 @@ namespace ValroNex
                 var _GetMax = (from trn in DBAcc.Acc_Tran_days
                                where trn.VoutcherTypeNo == Convert.ToInt32(VoucherNo) && trn.CompanyID == CompID && trn.BranchID == BranchID
                                select (int)trn.Vo_no).Max();
-                return (int)(_GetMax + 1);
+                return _GetMax + 1;
             }
             catch
             {
@@ -115,10 +115,10 @@ namespace ValroNex
                 Acc0.Month = Convert.ToDateTime(Invoice.Sell_Date).Month;
                 Acc0.Year = Convert.ToDateTime(Invoice.Sell_Date).Year;
                 Acc0.FixMonth = 0;
-                Acc0.CurrancyID = Convert.ToInt32(1);
-                Acc0.CConverter = Convert.ToDouble(0);
-                Acc0.TranStatusID = Convert.ToInt32(1);
-                Acc0.UserTypeID = Convert.ToInt32(1);
+                Acc0.CurrancyID = 1;
+                Acc0.CConverter = 0;
+                Acc0.TranStatusID = 1;
+                Acc0.UserTypeID = 1;
                 Acc0.UserName = "POS Trans";
                 Acc0.CompanyID = CompID;
                 Acc0.BranchID = BranchID;
@@ -133,7 +133,7 @@ namespace ValroNex
                 Acc.Vo_no = Invoice.Invoice_No;
                 Acc.Vo_date = Convert.ToDateTime(Invoice.Sell_Date);
                 Acc.Debt = 0;
-                Acc.Credit = Convert.ToDouble(taxValue);
+                Acc.Credit = taxValue;
                 Acc.C_Debt = 0;
                 Acc.C_Credit = 0;
                 Acc.Subject = " مبيعات  رقم " + InvoiceNo.ToString();
@@ -145,10 +145,10 @@ namespace ValroNex
                 Acc.Month = Convert.ToDateTime(Invoice.Sell_Date).Month;
                 Acc.Year = Convert.ToDateTime(Invoice.Sell_Date).Year;
                 Acc.FixMonth = 0;
-                Acc.CurrancyID = Convert.ToInt32(1);
-                Acc.CConverter = Convert.ToDouble(0);
-                Acc.TranStatusID = Convert.ToInt32(1);
-                Acc.UserTypeID = Convert.ToInt32(1);
+                Acc.CurrancyID = 1;
+                Acc.CConverter = 0;
+                Acc.TranStatusID = 1;
+                Acc.UserTypeID = 1;
                 Acc.CompanyID = CompID;
                 Acc.BranchID = BranchID;
                 Acc.UserName = "POS Trans";
@@ -162,7 +162,7 @@ namespace ValroNex
                 Acc2.Vo_no = Invoice.Invoice_No;
                 Acc2.Vo_date = Convert.ToDateTime(Invoice.Sell_Date);
                 Acc2.Debt = 0;
-                Acc2.Credit = Convert.ToDouble(SumTaxT);
+                Acc2.Credit = SumTaxT;
                 Acc2.C_Debt = 0;
                 Acc2.C_Credit = 0;
                 Acc2.Subject = " مبيعات  رقم " + InvoiceNo.ToString();
@@ -174,10 +174,10 @@ namespace ValroNex
                 Acc2.Month = Convert.ToDateTime(Invoice.Sell_Date).Month;
                 Acc2.Year = Convert.ToDateTime(Invoice.Sell_Date).Year;
                 Acc2.FixMonth = 0;
-                Acc2.CurrancyID = Convert.ToInt32(1);
-                Acc2.CConverter = Convert.ToDouble(0);
-                Acc2.TranStatusID = Convert.ToInt32(1);
-                Acc2.UserTypeID = Convert.ToInt32(1);
+                Acc2.CurrancyID = 1;
+                Acc2.CConverter = 0;
+                Acc2.TranStatusID = 1;
+                Acc2.UserTypeID = 1;
                 Acc2.UserName = "POS Trans";
                 Acc2.CompanyID = CompID;
                 Acc2.BranchID = BranchID;
@@ -233,7 +233,7 @@ namespace ValroNex
                 Acc0.TranNumber = 0;
                 Acc0.AccountDetailNO = Convert.ToString(Setting.CashAccount);
                 Acc0.VoutcherTypeNo = Convert.ToInt32(Setting.VtRinv);
-                Acc0.Vo_no = Convert.ToInt32(_VoucherNo);
+                Acc0.Vo_no = _VoucherNo;
                 Acc0.Vo_date = Convert.ToDateTime(Invoice.Return_Date);
                 Acc0.Debt = 0;
                 Acc0.Credit = Total;
@@ -248,10 +248,10 @@ namespace ValroNex
                 Acc0.Month = Convert.ToDateTime(Invoice.Return_Date).Month;
                 Acc0.Year = Convert.ToDateTime(Invoice.Return_Date).Year;
                 Acc0.FixMonth = 0;
-                Acc0.CurrancyID = Convert.ToInt32(1);
-                Acc0.CConverter = Convert.ToDouble(0);
-                Acc0.TranStatusID = Convert.ToInt32(1);
-                Acc0.UserTypeID = Convert.ToInt32(1);
+                Acc0.CurrancyID = 1;
+                Acc0.CConverter = 0;
+                Acc0.TranStatusID = 1;
+                Acc0.UserTypeID = 1;
                 Acc0.UserName = "POS Trans";
                 Acc0.CompanyID = CompID;
                 Acc0.BranchID = BranchID;
@@ -263,12 +263,12 @@ namespace ValroNex
                 Acc.TranNumber = 1;
                 Acc.AccountDetailNO = Convert.ToString(Setting.Tax16);
                 Acc.VoutcherTypeNo = Convert.ToInt32(Setting.VtRinv);
-                Acc.Vo_no = Convert.ToInt32(_VoucherNo);
+                Acc.Vo_no = _VoucherNo;
                 Acc.Vo_date = Convert.ToDateTime(Invoice.Return_Date);
                 // Takes whatever Total holds beyond the net amount, so tax and any service charge
                 // both land on the tax account: 20.88 − 18 = 2.88. This makes line 1 plus line 2
                 // equal the cash credit exactly.
-                Acc.Debt = Convert.ToDouble(Total - SumTaxT);
+                Acc.Debt = Total - SumTaxT;
                 Acc.Credit = 0;
                 Acc.C_Debt = 0;
                 Acc.C_Credit = 0;
@@ -281,10 +281,10 @@ namespace ValroNex
                 Acc.Month = Convert.ToDateTime(Invoice.Return_Date).Month;
                 Acc.Year = Convert.ToDateTime(Invoice.Return_Date).Year;
                 Acc.FixMonth = 0;
-                Acc.CurrancyID = Convert.ToInt32(1);
-                Acc.CConverter = Convert.ToDouble(0);
-                Acc.TranStatusID = Convert.ToInt32(1);
-                Acc.UserTypeID = Convert.ToInt32(1);
+                Acc.CurrancyID = 1;
+                Acc.CConverter = 0;
+                Acc.TranStatusID = 1;
+                Acc.UserTypeID = 1;
                 Acc.UserName = "POS Trans";
                 Acc.CompanyID = CompID;
                 Acc.BranchID = BranchID;
@@ -294,9 +294,9 @@ namespace ValroNex
                 Acc2.TranNumber = 2;
                 Acc2.AccountDetailNO = Convert.ToString(Setting.RSalesAccount);
                 Acc2.VoutcherTypeNo = Convert.ToInt32(Setting.VtRinv);
-                Acc2.Vo_no = Convert.ToInt32(_VoucherNo);
+                Acc2.Vo_no = _VoucherNo;
                 Acc2.Vo_date = Convert.ToDateTime(Invoice.Return_Date);
-                Acc2.Debt = Convert.ToDouble(SumTaxT);
+                Acc2.Debt = SumTaxT;
                 Acc2.Credit = 0;
                 Acc2.C_Debt = 0;
                 Acc2.C_Credit = 0;
@@ -309,10 +309,10 @@ namespace ValroNex
                 Acc2.Month = Convert.ToDateTime(Invoice.Return_Date).Month;
                 Acc2.Year = Convert.ToDateTime(Invoice.Return_Date).Year;
                 Acc2.FixMonth = 0;
-                Acc2.CurrancyID = Convert.ToInt32(1);
-                Acc2.CConverter = Convert.ToDouble(0);
-                Acc2.TranStatusID = Convert.ToInt32(1);
-                Acc2.UserTypeID = Convert.ToInt32(1);
+                Acc2.CurrancyID = 1;
+                Acc2.CConverter = 0;
+                Acc2.TranStatusID = 1;
+                Acc2.UserTypeID = 1;
                 Acc2.UserName = "POS Trans";
                 Acc2.CompanyID = CompID;
                 Acc2.BranchID = BranchID;
@@ -374,9 +374,9 @@ namespace ValroNex
                     Acc0.TranNumber = 0;
                     Acc0.AccountDetailNO = Convert.ToString(Setting.PurchaseAccount);
                     Acc0.VoutcherTypeNo = Convert.ToInt32(Setting.VtP);
-                    Acc0.Vo_no = Convert.ToInt32(_VoucherNo);
+                    Acc0.Vo_no = _VoucherNo;
                     Acc0.Vo_date = Convert.ToDateTime(Invoice.Sell_Date);
-                    Acc0.Debt = Convert.ToDouble(Debit);
+                    Acc0.Debt = Debit;
                     Acc0.Credit = 0;
                     Acc0.C_Debt = 0;
                     Acc0.C_Credit = 0;
@@ -389,10 +389,10 @@ namespace ValroNex
                     Acc0.Month = Convert.ToDateTime(Invoice.Sell_Date).Month;
                     Acc0.Year = Convert.ToDateTime(Invoice.Sell_Date).Year;
                     Acc0.FixMonth = 0;
-                    Acc0.CurrancyID = Convert.ToInt32(1);
-                    Acc0.CConverter = Convert.ToDouble(0);
-                    Acc0.TranStatusID = Convert.ToInt32(1);
-                    Acc0.UserTypeID = Convert.ToInt32(1);
+                    Acc0.CurrancyID = 1;
+                    Acc0.CConverter = 0;
+                    Acc0.TranStatusID = 1;
+                    Acc0.UserTypeID = 1;
                     Acc0.UserName = "POS Trans";
                     DBAcc.Acc_Tran_days.InsertOnSubmit(Acc0);
 
@@ -404,9 +404,9 @@ namespace ValroNex
                     Acc.TranNumber = 0;
                     Acc.AccountDetailNO = Convert.ToString(Setting.Tax0);
                     Acc.VoutcherTypeNo = Convert.ToInt32(Setting.VtP);
-                    Acc.Vo_no = Convert.ToInt32(_VoucherNo);
+                    Acc.Vo_no = _VoucherNo;
                     Acc.Vo_date = Convert.ToDateTime(Invoice.Sell_Date);
-                    Acc.Debt = Convert.ToDouble(Tax);
+                    Acc.Debt = Tax;
                     Acc.Credit = 0;
                     Acc.C_Debt = 0;
                     Acc.C_Credit = 0;
@@ -419,10 +419,10 @@ namespace ValroNex
                     Acc.Month = Convert.ToDateTime(Invoice.Sell_Date).Month;
                     Acc.Year = Convert.ToDateTime(Invoice.Sell_Date).Year;
                     Acc.FixMonth = 0;
-                    Acc.CurrancyID = Convert.ToInt32(1);
-                    Acc.CConverter = Convert.ToDouble(0);
-                    Acc.TranStatusID = Convert.ToInt32(1);
-                    Acc.UserTypeID = Convert.ToInt32(1);
+                    Acc.CurrancyID = 1;
+                    Acc.CConverter = 0;
+                    Acc.TranStatusID = 1;
+                    Acc.UserTypeID = 1;
                     Acc.UserName = "POS Trans";
                     DBAcc.Acc_Tran_days.InsertOnSubmit(Acc);
 
@@ -430,10 +430,10 @@ namespace ValroNex
                     Acc2.TranNumber = 0;
                     Acc2.AccountDetailNO = Convert.ToString(Setting.CashAccount);
                     Acc2.VoutcherTypeNo = Convert.ToInt32(Setting.VtP);
-                    Acc2.Vo_no = Convert.ToInt32(_VoucherNo);
+                    Acc2.Vo_no = _VoucherNo;
                     Acc2.Vo_date = Convert.ToDateTime(Invoice.Sell_Date);
                     Acc2.Debt = 0;
-                    Acc2.Credit = Convert.ToDouble(Credit);
+                    Acc2.Credit = Credit;
                     Acc2.C_Debt = 0;
                     Acc2.C_Credit = 0;
                     Acc2.Subject = " مبيعات رقم " + InvoiceNo.ToString();
@@ -445,10 +445,10 @@ namespace ValroNex
                     Acc2.Month = Convert.ToDateTime(Invoice.Sell_Date).Month;
                     Acc2.Year = Convert.ToDateTime(Invoice.Sell_Date).Year;
                     Acc2.FixMonth = 0;
-                    Acc2.CurrancyID = Convert.ToInt32(1);
-                    Acc2.CConverter = Convert.ToDouble(0);
-                    Acc2.TranStatusID = Convert.ToInt32(1);
-                    Acc2.UserTypeID = Convert.ToInt32(1);
+                    Acc2.CurrancyID = 1;
+                    Acc2.CConverter = 0;
+                    Acc2.TranStatusID = 1;
+                    Acc2.UserTypeID = 1;
                     Acc2.UserName = "POS Trans";
                     DBAcc.Acc_Tran_days.InsertOnSubmit(Acc2);
 
@@ -495,9 +495,9 @@ namespace ValroNex
                     Acc0.TranNumber = 0;
                     Acc0.AccountDetailNO = Convert.ToString(Setting.PurchaseAccount);
                     Acc0.VoutcherTypeNo = Convert.ToInt32(Setting.VtP);
-                    Acc0.Vo_no = Convert.ToInt32(_VoucherNo);
+                    Acc0.Vo_no = _VoucherNo;
                     Acc0.Vo_date = Convert.ToDateTime(Invoice.Sell_Date);
-                    Acc0.Debt = Convert.ToDouble(Debit);
+                    Acc0.Debt = Debit;
                     Acc0.Credit = 0;
                     Acc0.C_Debt = 0;
                     Acc0.C_Credit = 0;
@@ -510,10 +510,10 @@ namespace ValroNex
                     Acc0.Month = Convert.ToDateTime(Invoice.Sell_Date).Month;
                     Acc0.Year = Convert.ToDateTime(Invoice.Sell_Date).Year;
                     Acc0.FixMonth = 0;
-                    Acc0.CurrancyID = Convert.ToInt32(1);
-                    Acc0.CConverter = Convert.ToDouble(0);
-                    Acc0.TranStatusID = Convert.ToInt32(1);
-                    Acc0.UserTypeID = Convert.ToInt32(1);
+                    Acc0.CurrancyID = 1;
+                    Acc0.CConverter = 0;
+                    Acc0.TranStatusID = 1;
+                    Acc0.UserTypeID = 1;
                     Acc0.UserName = "POS Trans";
                     DBAcc.Acc_Tran_days.InsertOnSubmit(Acc0);
 
@@ -525,9 +525,9 @@ namespace ValroNex
                     Acc.TranNumber = 0;
                     Acc.AccountDetailNO = Convert.ToString(Setting.Tax0);
                     Acc.VoutcherTypeNo = Convert.ToInt32(Setting.VtP);
-                    Acc.Vo_no = Convert.ToInt32(_VoucherNo);
+                    Acc.Vo_no = _VoucherNo;
                     Acc.Vo_date = Convert.ToDateTime(Invoice.Sell_Date);
-                    Acc.Debt = Convert.ToDouble(Tax);
+                    Acc.Debt = Tax;
                     Acc.Credit = 0;
                     Acc.C_Debt = 0;
                     Acc.C_Credit = 0;
@@ -540,10 +540,10 @@ namespace ValroNex
                     Acc.Month = Convert.ToDateTime(Invoice.Sell_Date).Month;
                     Acc.Year = Convert.ToDateTime(Invoice.Sell_Date).Year;
                     Acc.FixMonth = 0;
-                    Acc.CurrancyID = Convert.ToInt32(1);
-                    Acc.CConverter = Convert.ToDouble(0);
-                    Acc.TranStatusID = Convert.ToInt32(1);
-                    Acc.UserTypeID = Convert.ToInt32(1);
+                    Acc.CurrancyID = 1;
+                    Acc.CConverter = 0;
+                    Acc.TranStatusID = 1;
+                    Acc.UserTypeID = 1;
                     Acc.UserName = "POS Trans";
                     DBAcc.Acc_Tran_days.InsertOnSubmit(Acc);
 
@@ -551,10 +551,10 @@ namespace ValroNex
                     Acc2.TranNumber = 0;
                     Acc2.AccountDetailNO = Convert.ToString(Setting.CashAccount);
                     Acc2.VoutcherTypeNo = Convert.ToInt32(Setting.VtP);
-                    Acc2.Vo_no = Convert.ToInt32(_VoucherNo);
+                    Acc2.Vo_no = _VoucherNo;
                     Acc2.Vo_date = Convert.ToDateTime(Invoice.Sell_Date);
                     Acc2.Debt = 0;
-                    Acc2.Credit = Convert.ToDouble(Credit);
+                    Acc2.Credit = Credit;
                     Acc2.C_Debt = 0;
                     Acc2.C_Credit = 0;
                     Acc2.Subject = " مبيعات رقم " + InvoiceNo.ToString();
@@ -566,10 +566,10 @@ namespace ValroNex
                     Acc2.Month = Convert.ToDateTime(Invoice.Sell_Date).Month;
                     Acc2.Year = Convert.ToDateTime(Invoice.Sell_Date).Year;
                     Acc2.FixMonth = 0;
-                    Acc2.CurrancyID = Convert.ToInt32(1);
-                    Acc2.CConverter = Convert.ToDouble(0);
-                    Acc2.TranStatusID = Convert.ToInt32(1);
-                    Acc2.UserTypeID = Convert.ToInt32(1);
+                    Acc2.CurrancyID = 1;
+                    Acc2.CConverter = 0;
+                    Acc2.TranStatusID = 1;
+                    Acc2.UserTypeID = 1;
                     Acc2.UserName = "POS Trans";
                     DBAcc.Acc_Tran_days.InsertOnSubmit(Acc2);
 
@@ -716,10 +716,10 @@ namespace ValroNex
                     Acc0.Month = Convert.ToDateTime(Master.Sell_Date).Month;
                     Acc0.Year = Convert.ToDateTime(Master.Sell_Date).Year;
                     Acc0.FixMonth = 0;
-                    Acc0.CurrancyID = Convert.ToInt32(1);
-                    Acc0.CConverter = Convert.ToDouble(0);
-                    Acc0.TranStatusID = Convert.ToInt32(1);
-                    Acc0.UserTypeID = Convert.ToInt32(1);
+                    Acc0.CurrancyID = 1;
+                    Acc0.CConverter = 0;
+                    Acc0.TranStatusID = 1;
+                    Acc0.UserTypeID = 1;
                     Acc0.UserName = "POS Purchase";
                     Acc0.CompanyID = CompID;
                     Acc0.BranchID = BranchID;
@@ -751,10 +751,10 @@ namespace ValroNex
                         Acc.Month = Convert.ToDateTime(Master.Sell_Date).Month;
                         Acc.Year = Convert.ToDateTime(Master.Sell_Date).Year;
                         Acc.FixMonth = 0;
-                        Acc.CurrancyID = Convert.ToInt32(1);
-                        Acc.CConverter = Convert.ToDouble(0);
-                        Acc.TranStatusID = Convert.ToInt32(1);
-                        Acc.UserTypeID = Convert.ToInt32(1);
+                        Acc.CurrancyID = 1;
+                        Acc.CConverter = 0;
+                        Acc.TranStatusID = 1;
+                        Acc.UserTypeID = 1;
                         Acc.UserName = "POS Purchase";
                         Acc.CompanyID = CompID;
                         Acc.BranchID = BranchID;
@@ -803,10 +803,10 @@ namespace ValroNex
                     Acc2.Month = Convert.ToDateTime(Master.Sell_Date).Month;
                     Acc2.Year = Convert.ToDateTime(Master.Sell_Date).Year;
                     Acc2.FixMonth = 0;
-                    Acc2.CurrancyID = Convert.ToInt32(1);
-                    Acc2.CConverter = Convert.ToDouble(0);
-                    Acc2.TranStatusID = Convert.ToInt32(1);
-                    Acc2.UserTypeID = Convert.ToInt32(1);
+                    Acc2.CurrancyID = 1;
+                    Acc2.CConverter = 0;
+                    Acc2.TranStatusID = 1;
+                    Acc2.UserTypeID = 1;
                     Acc2.UserName = "POS Purchase";
                     Acc2.CompanyID = CompID;
                     Acc2.BranchID = BranchID;
@@ -978,7 +978,7 @@ namespace ValroNex
 
                     Acc0.Vo_no = Receipt_Voucher_ID;
                     Acc0.Vo_date = Convert.ToDateTime(Receipt_Voucher_Date);
-                    Acc0.Credit = Convert.ToDouble(ReceiptVoucherVal);
+                    Acc0.Credit = ReceiptVoucherVal;
                     Acc0.Debt = 0;
                     Acc0.C_Debt = 0;
                     Acc0.C_Credit = 0;
@@ -1001,10 +1001,10 @@ namespace ValroNex
                     Acc0.Month = Convert.ToDateTime(Receipt_Voucher_Date).Month;
                     Acc0.Year = Convert.ToDateTime(Receipt_Voucher_Date).Year;
                     Acc0.FixMonth = 0;
-                    Acc0.CurrancyID = Convert.ToInt32(1);
-                    Acc0.CConverter = Convert.ToDouble(0);
-                    Acc0.TranStatusID = Convert.ToInt32(1);
-                    Acc0.UserTypeID = Convert.ToInt32(1);
+                    Acc0.CurrancyID = 1;
+                    Acc0.CConverter = 0;
+                    Acc0.TranStatusID = 1;
+                    Acc0.UserTypeID = 1;
                     Acc0.UserName = "POS Trans";
                     Acc0.CompanyID = CompID;
                     Acc0.BranchID = BranchID;
@@ -1035,7 +1035,7 @@ namespace ValroNex
 
                     Acc.Vo_no = Receipt_Voucher_ID;
                     Acc.Vo_date = Convert.ToDateTime(Receipt_Voucher_Date);
-                    Acc.Debt = Convert.ToDouble(ReceiptVoucherVal);
+                    Acc.Debt = ReceiptVoucherVal;
                     Acc.Credit = 0;
                     Acc.C_Debt = 0;
                     Acc.C_Credit = 0;
@@ -1047,10 +1047,10 @@ namespace ValroNex
                     Acc.Month = Convert.ToDateTime(Receipt_Voucher_Date).Month;
                     Acc.Year = Convert.ToDateTime(Receipt_Voucher_Date).Year;
                     Acc.FixMonth = 0;
-                    Acc.CurrancyID = Convert.ToInt32(1);
-                    Acc.CConverter = Convert.ToDouble(0);
-                    Acc.TranStatusID = Convert.ToInt32(1);
-                    Acc.UserTypeID = Convert.ToInt32(1);
+                    Acc.CurrancyID = 1;
+                    Acc.CConverter = 0;
+                    Acc.TranStatusID = 1;
+                    Acc.UserTypeID = 1;
                     Acc.UserName = "POS Trans";
                     Acc.CompanyID = CompID;
                     Acc.BranchID = BranchID;
@@ -1117,10 +1117,10 @@ namespace ValroNex
                     Acc0.Month = Convert.ToDateTime(Master.Sell_Date).Month;
                     Acc0.Year = Convert.ToDateTime(Master.Sell_Date).Year;
                     Acc0.FixMonth = 0;
-                    Acc0.CurrancyID = Convert.ToInt32(1);
-                    Acc0.CConverter = Convert.ToDouble(0);
-                    Acc0.TranStatusID = Convert.ToInt32(1);
-                    Acc0.UserTypeID = Convert.ToInt32(1);
+                    Acc0.CurrancyID = 1;
+                    Acc0.CConverter = 0;
+                    Acc0.TranStatusID = 1;
+                    Acc0.UserTypeID = 1;
                     Acc0.UserName = "POS Purchase";
                     Acc0.CompanyID = CompID;
                     Acc0.BranchID = BranchID;
@@ -1151,10 +1151,10 @@ namespace ValroNex
                         Acc.Month = Convert.ToDateTime(Master.Sell_Date).Month;
                         Acc.Year = Convert.ToDateTime(Master.Sell_Date).Year;
                         Acc.FixMonth = 0;
-                        Acc.CurrancyID = Convert.ToInt32(1);
-                        Acc.CConverter = Convert.ToDouble(0);
-                        Acc.TranStatusID = Convert.ToInt32(1);
-                        Acc.UserTypeID = Convert.ToInt32(1);
+                        Acc.CurrancyID = 1;
+                        Acc.CConverter = 0;
+                        Acc.TranStatusID = 1;
+                        Acc.UserTypeID = 1;
                         Acc.UserName = "POS Purchase";
                         Acc.CompanyID = CompID;
                         Acc.BranchID = BranchID;
@@ -1199,10 +1199,10 @@ namespace ValroNex
                     Acc2.Month = Convert.ToDateTime(Master.Sell_Date).Month;
                     Acc2.Year = Convert.ToDateTime(Master.Sell_Date).Year;
                     Acc2.FixMonth = 0;
-                    Acc2.CurrancyID = Convert.ToInt32(1);
-                    Acc2.CConverter = Convert.ToDouble(0);
-                    Acc2.TranStatusID = Convert.ToInt32(1);
-                    Acc2.UserTypeID = Convert.ToInt32(1);
+                    Acc2.CurrancyID = 1;
+                    Acc2.CConverter = 0;
+                    Acc2.TranStatusID = 1;
+                    Acc2.UserTypeID = 1;
                     Acc2.UserName = "POS Purchase";
                     Acc2.CompanyID = CompID;
                     Acc2.BranchID = BranchID;
