@@ -74,7 +74,6 @@ namespace ValroNex
             var SlaveInvs = DBPOS.SlaveInvs.Where(x => x.Inv_No == InvoiceNo && x.BranchNo == BranchNo).ToList();
             var Setting = DBPOS.SettingAccounts.Where(x => x.BranchNo == BranchNo).SingleOrDefault();
 
-            var SumT = Math.Round((double)SlaveInvs.Sum(SlaveInv => SlaveInv.Qty * SlaveInv.Sell_Price * SlaveInv.Discount_Per),3);
             // Net after discount, rounded to 3 decimals. For example, Qty 2 at price 10 with
             // Discount_Per 0.1 gives 2 × 10 × 0.9 = 18.
             var SumTaxT = Math.Round((double)SlaveInvs.Sum(SlaveInv => SlaveInv.Qty * SlaveInv.Sell_Price * (1 - SlaveInv.Discount_Per)),3);
@@ -854,9 +853,7 @@ namespace ValroNex
 
                 foreach (var item in Slavs)
                 {
-                    SlavePurchase Sav = new SlavePurchase();
-                    Sav = item;
-                    DBPOS.SlavePurchases.InsertOnSubmit(Sav);
+                    DBPOS.SlavePurchases.InsertOnSubmit(item);
                     DBPOS.SubmitChanges();
 
                 }
