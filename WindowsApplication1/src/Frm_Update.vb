@@ -137,17 +137,17 @@ Public Class Frm_Update
 
             Try
 
-                Dim serverRequest1 As FtpWebRequest = FtpWebRequest.Create(serverFolder)
-                serverRequest1.Method = WebRequestMethods.Ftp.ListDirectory
-                serverRequest1.Credentials = serverCredential
+                Dim listRequest As FtpWebRequest = FtpWebRequest.Create(serverFolder)
+                listRequest.Method = WebRequestMethods.Ftp.ListDirectory
+                listRequest.Credentials = serverCredential
                 Try
-                    Using serverResponse4 As FtpWebResponse = serverRequest1.GetResponse()
-                        Using stream1 As Stream = serverResponse4.GetResponseStream
-                            Using readStream1 As StreamReader = New StreamReader(stream1)
+                    Using listResponse As FtpWebResponse = listRequest.GetResponse()
+                        Using listStream As Stream = listResponse.GetResponseStream
+                            Using listReader As StreamReader = New StreamReader(listStream)
 
-                                Do Until readStream1.EndOfStream
+                                Do Until listReader.EndOfStream
                                     ServicePointManager.Expect100Continue = False
-                                    Dim line As String = readStream1.ReadLine()
+                                    Dim line As String = listReader.ReadLine()
 
                                     If Not IsPlainFileName(line) Then
                                         Continue Do
