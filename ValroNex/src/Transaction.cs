@@ -870,8 +870,8 @@ namespace ValroNex
         /// </summary>
         bool IScurrect(int InvoiceNo)
         {
-            double Debit1 = 0;
-            double Credit1 = 0;
+            double expectedDebit = 0;
+            double expectedCredit = 0;
             double Tax = 0;
             var Invoice = DBPOS.MasterPurchases.Where(x => x.Purchase_No == InvoiceNo).SingleOrDefault();
             var SlaveInvs = DBPOS.SlavePurchases.Where(x => x.Purchase_No == InvoiceNo).ToList();
@@ -880,24 +880,24 @@ namespace ValroNex
 
             // The same formula as the credit posted by TransactionVoucher, so an unchanged
             // purchase matches it term for term.
-            Credit1 = SlaveInvs.Sum(R => (R.Qty * R.Sell_Price) - (R.Discount_Per / 100) * R.Qty * R.Sell_Price + R.Qty * R.Sell_Price * R.Tax_Per / 100 - R.Qty * R.Sell_Price * R.Tax_Per / 100 * R.Discount_Per / 100).Value;
+            expectedCredit = SlaveInvs.Sum(R => (R.Qty * R.Sell_Price) - (R.Discount_Per / 100) * R.Qty * R.Sell_Price + R.Qty * R.Sell_Price * R.Tax_Per / 100 - R.Qty * R.Sell_Price * R.Tax_Per / 100 * R.Discount_Per / 100).Value;
 
             if (Invoice.Tax_free_Card_No == "0")
             {
-                Debit1 = Convert.ToDouble(SlaveInvs.Sum(R => (R.Qty * R.Sell_Price) - (R.Discount_Per / 100) * R.Qty * R.Sell_Price));
+                expectedDebit = Convert.ToDouble(SlaveInvs.Sum(R => (R.Qty * R.Sell_Price) - (R.Discount_Per / 100) * R.Qty * R.Sell_Price));
                 Tax = SlaveInvs.Sum(R => R.Qty * R.Sell_Price * R.Tax_Per / 100 - R.Qty * R.Sell_Price * R.Tax_Per / 100 * R.Discount_Per / 100).Value;
             }
             else
             {
-                Debit1 = Convert.ToDouble(SlaveInvs.Sum(R => (R.Qty * R.Sell_Price) - (R.Discount_Per / 100) * R.Qty * R.Sell_Price + R.Qty * R.Sell_Price * R.Tax_Per / 100 - R.Qty * R.Sell_Price * R.Tax_Per / 100 * R.Discount_Per / 100));
+                expectedDebit = Convert.ToDouble(SlaveInvs.Sum(R => (R.Qty * R.Sell_Price) - (R.Discount_Per / 100) * R.Qty * R.Sell_Price + R.Qty * R.Sell_Price * R.Tax_Per / 100 - R.Qty * R.Sell_Price * R.Tax_Per / 100 * R.Discount_Per / 100));
             }
 
 
 
             var voucherRows = DBAcc.Acc_Tran_days.Where(R => R.Vo_no == InvoiceNo && R.VoutcherTypeNo == Setting.VtP).ToList();
-            if (voucherRows.Where(R => R.AccountDetailNO == Setting.PurchaseAccount.ToString()).FirstOrDefault().Debt != Debit1)
+            if (voucherRows.Where(R => R.AccountDetailNO == Setting.PurchaseAccount.ToString()).FirstOrDefault().Debt != expectedDebit)
                 return false;
-            if (voucherRows.Where(R => R.AccountDetailNO != Setting.Tax0.ToString() && R.AccountDetailNO != Setting.PurchaseAccount.ToString()).FirstOrDefault().Credit != Credit1)
+            if (voucherRows.Where(R => R.AccountDetailNO != Setting.Tax0.ToString() && R.AccountDetailNO != Setting.PurchaseAccount.ToString()).FirstOrDefault().Credit != expectedCredit)
                 return false;
             else
             {
