@@ -1,5 +1,5 @@
 ''' <summary>
-''' The product members that 004's Product calls and the other ProductData files lack: lookups by
+''' The product members that POSBuissnes's Product calls and the other ProductData files lack: lookups by
 ''' id and barcode, quantities in and out, the scale export table (ScaleExport), stores of the
 ''' multi-store quantities, alternative (ProdactAlter) and excluded (ProdactAnti) items.
 ''' </summary>

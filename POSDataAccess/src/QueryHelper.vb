@@ -2,7 +2,7 @@ Imports System.Data.SqlClient
 
 ''' <summary>
 ''' Parameterised queries for the data classes written later (Hold_Table_DataAcces, SecurityData,
-''' the customer tree and the other members that 004 calls): p holds name, value pairs, and
+''' the customer tree and the other members that POSBuissnes calls): p holds name, value pairs, and
 ''' Nothing goes to the database as NULL.
 ''' </summary>
 Friend Module QueryHelper

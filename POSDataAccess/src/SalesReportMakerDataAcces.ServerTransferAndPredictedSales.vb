@@ -2,7 +2,7 @@ Imports System.Data.SqlClient
 Imports System.Drawing
 
 ''' <summary>
-''' The sales-report members that 004's SalesReportMaker calls and the other files of this class
+''' The sales-report members that POSBuissnes's SalesReportMaker calls and the other files of this class
 ''' lack: payments of a multi-payment invoice, renumbering, costs, invoices not sent to the server,
 ''' card-integration rows, duplicate lines and the predicted monthly sales kept on the server.
 ''' </summary>
