@@ -9,7 +9,7 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
     Public Shared Function printZ2report(StartDate, EndDate, StartTime, EndTime, Capten_No, Pno)
         Dim Conn As New SqlConnection(ConStr)
         Dim Cmd As New SqlCommand
-        Dim im2sdd As New SqlDataAdapter
+        Dim Da As New SqlDataAdapter
         Cmd.Connection = Conn
 
         ' TotalSellPrice prices whole offer bundles at OfferPrice and the leftover units at
@@ -60,15 +60,15 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
         ' Only Fill is guarded, and a failed query is passed on to the caller rather than
         ' returned as an empty table.
         Try
-            im2sdd.SelectCommand = Cmd
-            im2sdd.Fill(Dt)
+            Da.SelectCommand = Cmd
+            Da.Fill(Dt)
         Catch ex As Exception
             Throw
         End Try
         ' Fill opens and closes the connection itself, so disposing it here needs no prior Close.
         Cmd.Dispose()
         Conn.Dispose()
-        im2sdd.Dispose()
+        Da.Dispose()
         Return Dt
     End Function
     ''' <summary>
@@ -78,7 +78,7 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
     Public Shared Function printPurTax(StartDate, EndDate, StartTime, EndTime)
         Dim Conn As New SqlConnection(ConStr)
         Dim Cmd As New SqlCommand
-        Dim DASalary As New SqlDataAdapter
+        Dim Da As New SqlDataAdapter
         Cmd.Connection = Conn
 
         ' Purchase lines hold Tax_Per as a whole percent, so the CASE matches 4, 16 and 8, unlike
@@ -107,14 +107,14 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
 
         Cmd.CommandText = search
         Cmd.CommandTimeout = 360
-        DASalary.SelectCommand = Cmd
-        Dim empList As New DataTable
+        Da.SelectCommand = Cmd
+        Dim Dt As New DataTable
         ' There is no Try here, unlike printZ2report, so query errors reach the caller.
-        DASalary.Fill(empList)
+        Da.Fill(Dt)
         Cmd.Dispose()
         Conn.Dispose()
-        DASalary.Dispose()
-        Return empList
+        Da.Dispose()
+        Return Dt
     End Function
     ''' <summary>
     ''' Returns sales, returns and purchases for the range in one table, signed so that column sums
@@ -123,7 +123,7 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
     Public Shared Function printNetTaxReport(StartDate, EndDate)
         Dim Conn As New SqlConnection(ConStr)
         Dim Cmd As New SqlCommand
-        Dim DASalary As New SqlDataAdapter
+        Dim Da As New SqlDataAdapter
         Cmd.Connection = Conn
         ' Signs for the net total are sales positive, returns negative, status 1 purchases
         ' negative and status 5 purchases positive. Sales and returns match Tax_Per as fractions,
@@ -148,13 +148,13 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
 
         Cmd.CommandText = search
         Cmd.CommandTimeout = 360
-        DASalary.SelectCommand = Cmd
-        Dim empList As New DataTable
-        DASalary.Fill(empList)
+        Da.SelectCommand = Cmd
+        Dim Dt As New DataTable
+        Da.Fill(Dt)
         Cmd.Dispose()
         Conn.Dispose()
-        DASalary.Dispose()
-        Return empList
+        Da.Dispose()
+        Return Dt
     End Function
     ''' <summary>
     ''' Runs the same query as PrintAlternativeItema and returns its rows, possibly none.
@@ -163,8 +163,8 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
         Dim Conn As New SqlConnection(ConStr)
         Dim Cmd As New SqlCommand
         Dim CheckHaveData As Boolean = False
-        Dim D_module As New DataTable
-        Dim SDA_module As New SqlDataAdapter
+        Dim Dt As New DataTable
+        Dim Da As New SqlDataAdapter
         Cmd.Connection = Conn
         ' The scalar subquery must return at most one row per product, and two
         ' Altratv_item_of_prodact rows with the same Barcod_Altrat make SQL Server raise an error.
@@ -175,26 +175,26 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
        "SELECT DISTINCT P_ADesc, P_Current_Qnty, P_EDesc, P_ID FROM Products WHERE    (P_ID =(SELECT     Barcod_Altrat  FROM Altratv_item_of_prodact WHERE      (Products.P_Barcode = Barcod_Altrat))) "
 
 
-        SDA_module.SelectCommand = Cmd
-        SDA_module.Fill(D_module)
+        Da.SelectCommand = Cmd
+        Da.Fill(Dt)
 
-        Return D_module
+        Return Dt
     End Function
     Public Shared Function PrintAlternativeItema() As DataTable
 
         Dim Conn As New SqlConnection(ConStr)
         Dim Cmd As New SqlCommand
         Dim CheckHaveData As Boolean = False
-        Dim D_module As New DataTable
-        Dim SDA_module As New SqlDataAdapter
+        Dim Dt As New DataTable
+        Dim Da As New SqlDataAdapter
         Cmd.Connection = Conn
         Cmd.CommandText =
        "SELECT DISTINCT P_ADesc, P_Current_Qnty, P_EDesc, P_ID FROM Products WHERE    (P_ID =(SELECT     Barcod_Altrat  FROM Altratv_item_of_prodact WHERE      (Products.P_Barcode = Barcod_Altrat))) "
 
-        SDA_module.SelectCommand = Cmd
-        SDA_module.Fill(D_module)
+        Da.SelectCommand = Cmd
+        Da.Fill(Dt)
         Try
-            Return D_module
+            Return Dt
         Catch ex As Exception
 
         Finally
