@@ -253,7 +253,7 @@ Partial Public Class ProductData
     Public Shared Function ReturnTax(ByVal P_Tax As Decimal) As DataTable
         Dim con As New SqlClient.SqlConnection(ConStr(False))
         Dim sCode As New SqlClient.SqlCommand
-        Dim dguPelnerel As New SqlClient.SqlDataAdapter
+        Dim da As New SqlClient.SqlDataAdapter
         Dim DTT As New DataTable
         sCode.Connection = con
         ' Exact match on Tax_Value across all companies and branches. A rate with no row gives an
@@ -262,11 +262,11 @@ Partial Public Class ProductData
         sCode.Parameters.AddWithValue("@P_Tax", P_Tax)
 
         Try
-            dguPelnerel.SelectCommand = sCode
-            dguPelnerel.Fill(DTT)
+            da.SelectCommand = sCode
+            da.Fill(DTT)
             sCode.Dispose()
             con.Dispose()
-            dguPelnerel.Dispose()
+            da.Dispose()
             Return DTT
         Catch ex As Exception
             Return Nothing
