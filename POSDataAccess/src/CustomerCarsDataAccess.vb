@@ -237,8 +237,7 @@ Public Class CustomerCarsDataAccess
             cnn.Open()
             ' No row converts to 0. A NULL reading throws and is turned into 0 by the Catch, so 0
             ' can mean "no reading" or "failed".
-            Dim CustCarOdometer As Double = CMD.ExecuteScalar
-            Return CustCarOdometer
+            Return CMD.ExecuteScalar
         Catch ex As Exception
             Return 0
         Finally

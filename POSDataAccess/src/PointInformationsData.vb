@@ -101,8 +101,7 @@ Public Class PointInformationsData
                     ' closing brace.
                     Dim startIndex = result.IndexOf(":") + 3
                     Dim endIndex = result.IndexOf("}") - 3
-                    Dim ipAddress = result.Substring(startIndex, endIndex - startIndex + 1)
-                    Return ipAddress
+                    Return result.Substring(startIndex, endIndex - startIndex + 1)
                 Else
                     ' Failures return message text instead of an address, so callers must tell the
                     ' two apart.
@@ -120,8 +119,7 @@ Public Class PointInformationsData
             Using client As New Net.WebClient()
                 ' This service answers with the bare address as plain text, so no parsing is
                 ' needed.
-                Dim result As String = client.DownloadString("https://api.ipify.org")
-                Return result
+                Return client.DownloadString("https://api.ipify.org")
             End Using
         Catch ex As Exception
             ' After a failure the function reaches its end and returns Nothing.

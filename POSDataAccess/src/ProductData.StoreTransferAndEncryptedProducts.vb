@@ -348,8 +348,7 @@ Partial Public Class ProductData
             AddEncryptProductCom.ExecuteNonQuery()
             Return 0
         Catch ex As Exception
-            Dim RV As Integer = 1
-            Return RV
+            Return 1
         Finally
             ' State 1 is ConnectionState.Open.
             If EncryptProductCon.State = 1 Then
@@ -458,11 +457,9 @@ Partial Public Class ProductData
             Con.Close()
             Con.Open()
             Command.ExecuteNonQuery()
-            Dim RV As Integer = 0
-            Return RV
+            Return 0
         Catch ex As Exception
-            Dim RV As Integer = 1
-            Return RV
+            Return 1
         Finally
             If Con.State = 1 Then
                 Con.Close()
@@ -491,11 +488,9 @@ Partial Public Class ProductData
             EncryptProductCon.Close()
             EncryptProductCon.Open()
             UpdateEncryptProductCom.ExecuteNonQuery()
-            Dim RV As Integer = 0
-            Return RV
+            Return 0
         Catch ex As Exception
-            Dim RV As Integer = 1
-            Return RV
+            Return 1
         Finally
             If EncryptProductCon.State = 1 Then
                 EncryptProductCon.Close()

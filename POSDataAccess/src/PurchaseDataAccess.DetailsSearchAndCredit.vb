@@ -205,8 +205,7 @@ and  CompID=@CompID  and BranchID = @BranchID "
 
         Try
             Cn.Open()
-            Dim BackQty As Integer = cmd.ExecuteNonQuery
-            Return BackQty
+            Return cmd.ExecuteNonQuery
         Catch ex As Exception
         Finally
             If Cn.State = ConnectionState.Open Then Cn.Close()

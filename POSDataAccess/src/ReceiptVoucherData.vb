@@ -734,8 +734,7 @@ FROM         Customers  "
             ' MAX over no rows gives NULL, and CInt of DBNull throws. The Catch swallows that, and
             ' the function ends with the Integer default 0. An empty company/branch therefore
             ' reports 0, and a highest ID of 41 reports 41.
-            Dim TheMaxValueInDB As Integer = CInt(SQLCmd.ExecuteScalar)
-            Return TheMaxValueInDB
+            Return CInt(SQLCmd.ExecuteScalar)
         Catch ex As Exception
         Finally
             If SQLCon.State = ConnectionState.Open Then

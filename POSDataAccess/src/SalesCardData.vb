@@ -126,8 +126,7 @@ Public Class SalesCardData
         Try
             db.Open()
             ' If this throws, no value is assigned, so the function returns 0.
-            Dim reader As Integer = Convert.ToInt32(cmd.ExecuteScalar())
-            Return reader
+            Return Convert.ToInt32(cmd.ExecuteScalar())
         Catch ex As Exception
 
         Finally

@@ -75,8 +75,7 @@ Public Module SharedModule
     Public Function GetComputerName() As String
         ' Till rows are matched on this host name, so renaming the machine changes which till, if
         ' any, is found.
-        Dim Name As String = Dns.GetHostName()
-        Return Name
+        Return Dns.GetHostName()
     End Function
     Public ReadOnly Property GetPos(CompID, BranchID) As String
         Get

@@ -140,8 +140,7 @@ Public Class ShortcutGroupData
         Dim SP As String = "sp_SubCategories_Search"
         Dim objParameters(1) As Object
         objParameters = New Object() {MyWhere, MyOrder}
-        Dim ds As DataSet = SqlHelper.ExecuteDataset(ConStr, SP, objParameters)
-        Return ds
+        Return SqlHelper.ExecuteDataset(ConStr, SP, objParameters)
     End Function
 #End Region
 

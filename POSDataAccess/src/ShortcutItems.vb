@@ -67,23 +67,20 @@ Public Class ShortcutItems
         Dim Wh As String = " where 1=1"
         Wh &= MyWhere
         objParameters = New Object() {Wh, MyOrder}
-        Dim ds As DataSet = SqlHelper.ExecuteDataset(ConStr, SP, objParameters)
-        Return ds
+        Return SqlHelper.ExecuteDataset(ConStr, SP, objParameters)
     End Function
 
     Function Offer_SelectSubCat(ByVal MyWhere As String, ByVal MyOrder As String)
         Dim SP As String = "sp_SubCategories_Search"
         Dim objParameters(1) As Object
         objParameters = New Object() {MyWhere, MyOrder}
-        Dim ds As DataSet = SqlHelper.ExecuteDataset(ConStr, SP, objParameters)
-        Return ds
+        Return SqlHelper.ExecuteDataset(ConStr, SP, objParameters)
     End Function
     Function Offer_SelectAllProduct(ByVal MyWhere As String, ByVal MyOrder As String)
         Dim SP As String = "sp_Products_Search"
         Dim objParameters(1) As Object
         objParameters = New Object() {MyWhere, MyOrder}
-        Dim ds As DataSet = SqlHelper.ExecuteDataset(ConStr, SP, objParameters)
-        Return ds
+        Return SqlHelper.ExecuteDataset(ConStr, SP, objParameters)
     End Function
 
 

@@ -44,8 +44,7 @@ Public Class UserGroups
     ''' </summary>
     Public Function SaveUserGroup()
 
-        Dim Add = UserGroupsData.AddUserGroup(Me._UserGroupsID, Me._UserGroupsADesc, Me._UserGroupsEDesc)
-        Return Add
+        Return UserGroupsData.AddUserGroup(Me._UserGroupsID, Me._UserGroupsADesc, Me._UserGroupsEDesc)
     End Function
 
     ''' <summary>
@@ -53,24 +52,20 @@ Public Class UserGroups
     ''' </summary>
     Public Shared Function ModifyUserGroup(userGroupID As Integer, userGroupAName As String, userGroupEName As String)
 
-        Dim Update = UserGroupsData.UpdateUserGroup(userGroupID, userGroupAName, userGroupEName)
-        Return Update
+        Return UserGroupsData.UpdateUserGroup(userGroupID, userGroupAName, userGroupEName)
     End Function
 
     Public Shared Function RemoveUserGroup(UserGroupID As Integer)
-        Dim Update = UserGroupsData.DeleteUserGroup(UserGroupID)
-        Return Update
+        Return UserGroupsData.DeleteUserGroup(UserGroupID)
     End Function
 
 
     Public Shared Function GetAll_UserGroupInformations() As DataSet
-        Dim dataset = UserGroupsData.SelectAll_UserGroupInformations()
-        Return dataset
+        Return UserGroupsData.SelectAll_UserGroupInformations()
     End Function
 
     Public Shared Function GetUserGroupInformations_ByID(UserGroupID As Integer) As DataSet
-        Dim dataset = UserGroupsData.SelectUserGroupInformations_ByID(UserGroupID)
-        Return dataset
+        Return UserGroupsData.SelectUserGroupInformations_ByID(UserGroupID)
     End Function
 
     ''' <summary>

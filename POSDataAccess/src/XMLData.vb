@@ -823,8 +823,7 @@ Public Class XMLData
         Dim FilePath As String = XMLFilePath
         Dim xmlText As String = File.ReadAllText(FilePath)
         Dim xmlBytes As Byte() = Encoding.UTF8.GetBytes(xmlText)
-        Dim base64String As String = Convert.ToBase64String(xmlBytes)
-        Return base64String
+        Return Convert.ToBase64String(xmlBytes)
     End Function
 
     Public Function SendRequest(ClientID As String, SecretKey As String, XMLFilePath As String) As String
