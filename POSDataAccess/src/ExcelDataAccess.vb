@@ -89,7 +89,6 @@ Public Class ExcelDataAccess
     Public Shared Function GetDataTempTable() As DataSet
 
         Dim da As New DataSet
-        Dim s As DataSet
         Dim cnn As New SqlConnection(ConStr)
         Dim cmd As New SqlClient.SqlCommand
         With cmd
@@ -99,14 +98,12 @@ Public Class ExcelDataAccess
         End With
         Dim sastr As New SqlClient.SqlDataAdapter(cmd)
         sastr.Fill(da)
-        s = da
-        Return s
+        Return da
 
     End Function
     Public Shared Function GetDataTabels(ByVal TableName As String) As DataSet
 
         Dim da As New DataSet
-        Dim s As DataSet
         Dim cnn As New SqlConnection(ConStr)
         Dim cmd As New SqlClient.SqlCommand
         Dim safeTableName As String = ""
@@ -121,8 +118,7 @@ Public Class ExcelDataAccess
         End With
         Dim sastr As New SqlClient.SqlDataAdapter(cmd)
         sastr.Fill(da)
-        s = da
-        Return s
+        Return da
 
     End Function
     ''' <summary>
