@@ -88,7 +88,7 @@ Public Class ExcelDataAccess
     End Function
     Public Shared Function GetDataTempTable() As DataSet
 
-        Dim da As New DataSet
+        Dim ds As New DataSet
         Dim cnn As New SqlConnection(ConStr)
         Dim cmd As New SqlClient.SqlCommand
         With cmd
@@ -96,14 +96,14 @@ Public Class ExcelDataAccess
             ' Reads the fixed table that ExcelToSqlData recreates on each import.
             .CommandText = "Select Top(5) * From TempTable"
         End With
-        Dim sastr As New SqlClient.SqlDataAdapter(cmd)
-        sastr.Fill(da)
-        Return da
+        Dim da As New SqlClient.SqlDataAdapter(cmd)
+        da.Fill(ds)
+        Return ds
 
     End Function
     Public Shared Function GetDataTabels(ByVal TableName As String) As DataSet
 
-        Dim da As New DataSet
+        Dim ds As New DataSet
         Dim cnn As New SqlConnection(ConStr)
         Dim cmd As New SqlClient.SqlCommand
         Dim safeTableName As String = ""
@@ -116,9 +116,9 @@ Public Class ExcelDataAccess
             .Connection = cnn
             .CommandText = "Select Top(5) * From " + safeTableName
         End With
-        Dim sastr As New SqlClient.SqlDataAdapter(cmd)
-        sastr.Fill(da)
-        Return da
+        Dim da As New SqlClient.SqlDataAdapter(cmd)
+        da.Fill(ds)
+        Return ds
 
     End Function
     ''' <summary>
