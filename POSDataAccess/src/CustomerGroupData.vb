@@ -120,7 +120,7 @@ Public Class CustomerGroupData
         da.Fill(ds)
         Return ds
     End Function
-    Public Shared Function SelectCustomerGroupInformations_ByID(ByVal ActvGrpID As Integer, ByVal CompID As Integer, ByVal BranchID As Integer) As DataSet
+    Public Shared Function SelectCustomerGroupInformations_ByID(ByVal CustGroupID As Integer, ByVal CompID As Integer, ByVal BranchID As Integer) As DataSet
         Dim cn As New SqlClient.SqlConnection(ConStr)
         Dim cmd As New SqlClient.SqlCommand
         Dim ds As New DataSet
@@ -130,7 +130,7 @@ Public Class CustomerGroupData
         cmd.CommandType = CommandType.StoredProcedure
         cmd.CommandText = "SP_Select_CustomerGroup_ByID"
 
-        cmd.Parameters.AddWithValue("@CustGroupID", ActvGrpID)
+        cmd.Parameters.AddWithValue("@CustGroupID", CustGroupID)
         cmd.Parameters.AddWithValue("@CompID", CompID)
         cmd.Parameters.AddWithValue("@BranchID", BranchID)
 
@@ -139,21 +139,21 @@ Public Class CustomerGroupData
         Return ds
     End Function
     Public Shared Function SelectLastSrl_CustomerGroup(ByVal CompID As Integer, ByVal BranchID As Integer) As Integer
-        Dim StudGroupID As Integer
+        Dim CustGroupID As Integer
         Dim cn As New SqlClient.SqlConnection(ConStr)
         Dim cmd As New SqlClient.SqlCommand
         cmd.Connection = cn
         cmd.CommandType = CommandType.StoredProcedure
         cmd.CommandText = "SP_GetLastSrl_CustomerGroup"
-        cmd.Parameters.AddWithValue("@CustGroupID", StudGroupID)
+        cmd.Parameters.AddWithValue("@CustGroupID", CustGroupID)
         cmd.Parameters.AddWithValue("@CompID", CompID)
         cmd.Parameters.AddWithValue("@BranchID", BranchID)
         cmd.Parameters("@CustGroupID").Direction = ParameterDirection.Output
         Try
             cn.Open()
             cmd.ExecuteScalar()
-            StudGroupID = cmd.Parameters("@CustGroupID").Value
-            Return StudGroupID
+            CustGroupID = cmd.Parameters("@CustGroupID").Value
+            Return CustGroupID
         Catch ex As Exception
             Throw
         Finally
