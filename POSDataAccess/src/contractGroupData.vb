@@ -125,7 +125,7 @@ Public Class ContractGroupData
         Return DS
     End Function
 
-    Public Shared Function SelectContractGroupInformations_ByID(ByVal ActvGrpID As Integer) As DataSet
+    Public Shared Function SelectContractGroupInformations_ByID(ByVal ContractGroupID As Integer) As DataSet
         Dim DBCon As SqlConnection = New SqlConnection(ConStr)
         Dim DBCom As SqlCommand = New SqlCommand
         Dim DS As DataSet = New DataSet
@@ -134,7 +134,7 @@ Public Class ContractGroupData
         DBCom.Connection = DBCon
         DBCom.CommandType = CommandType.StoredProcedure
         DBCom.CommandText = "SP_Select_ContractGroup_ByID"
-        DBCom.Parameters.AddWithValue("@CustGroupID", ActvGrpID)
+        DBCom.Parameters.AddWithValue("@CustGroupID", ContractGroupID)
 
         SDA.SelectCommand = DBCom
         SDA.Fill(DS)
