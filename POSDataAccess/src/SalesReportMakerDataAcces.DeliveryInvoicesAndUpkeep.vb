@@ -9,10 +9,10 @@ Partial Public Class SalesReportMakerDataAcces
     ''' customer, region, delivery man or tax row.
     ''' </summary>
     Public Shared Function GetInvoicesHaveDelivary(ByVal StartDate As Object, ByVal EndDate As Object, ByVal CasherID As Object, ByVal PointNumber As Object, ByVal StartTime As Object, ByVal EndTime As Object, Optional ByVal InvNo As Integer = 0) As DataTable
-        Dim madb As New SqlConnection(ConStr)
+        Dim con As New SqlConnection(ConStr)
         Dim cmd As New SqlCommand()
         Dim sda As New SqlDataAdapter
-        cmd.Connection = madb
+        cmd.Connection = con
 
         ' Optional filters are appended with " AND ...", so this text must end inside the WHERE
         ' clause with no ORDER BY or GROUP BY after it.
@@ -56,7 +56,7 @@ Partial Public Class SalesReportMakerDataAcces
             sda.SelectCommand = cmd
             sda.Fill(dt)
             cmd.Dispose()
-            madb.Dispose()
+            con.Dispose()
             sda.Dispose()
             Return dt
         Catch ex As Exception
@@ -292,11 +292,11 @@ Partial Public Class SalesReportMakerDataAcces
     ''' order.
     ''' </summary>
     Public Shared Function GetAllInvoice(ByVal StartDate, ByVal End_Sell_Time, ByVal BranchNo, ByVal startTime, ByVal endTime) As DataTable
-        Dim madb As New SqlConnection(ConStr)
+        Dim con As New SqlConnection(ConStr)
         Dim cmd As New SqlCommand()
         Dim sda As New SqlDataAdapter
 
-        cmd.Connection = madb
+        cmd.Connection = con
         cmd.CommandText = " select * from MasterInvoice  where (Branch_No=@BranchNo ) AND  (MasterInvoice.Sell_Time >= @Start_Sell_Time) " &
                          "AND (MasterInvoice.Sell_Time <= @End_Sell_Time) ORDER BY Sell_Time"
         cmd.Parameters.AddWithValue("@Start_Sell_Time", Convert.ToDateTime((StartDate & " ") & startTime))
@@ -307,7 +307,7 @@ Partial Public Class SalesReportMakerDataAcces
         Dim dt As New DataTable
         sda.Fill(dt)
         cmd.Dispose()
-        madb.Dispose()
+        con.Dispose()
         sda.Dispose()
         Return dt
 
@@ -318,11 +318,11 @@ Partial Public Class SalesReportMakerDataAcces
     ''' returns several rows. On error the empty table is returned.
     ''' </summary>
     Public Shared Function GetBeforeInvoice(InvNo) As DataTable
-        Dim madb As New SqlConnection(ConStr)
+        Dim con As New SqlConnection(ConStr)
         Dim cmd As New SqlCommand()
         Dim sda As New SqlDataAdapter
 
-        cmd.Connection = madb
+        cmd.Connection = con
         cmd.CommandText = " select * from MasterInvoice  where (MasterInvoice.Invoice_No =@InvNo) "
         cmd.Parameters.AddWithValue("@InvNo", InvNo)
         cmd.CommandTimeout = 360
@@ -332,7 +332,7 @@ Partial Public Class SalesReportMakerDataAcces
             sda.SelectCommand = cmd
             sda.Fill(dt)
             cmd.Dispose()
-            madb.Dispose()
+            con.Dispose()
             sda.Dispose()
             Return dt
         Catch ex As Exception
@@ -345,11 +345,11 @@ Partial Public Class SalesReportMakerDataAcces
     ''' time fallbacks as the other reports.
     ''' </summary>
     Public Shared Function Get_VlaueOfSaleByPaymentsTypeAndRetuns(StartDate, EndDate, CasherID, Point_Number, StartTime, EndTime, BranchNo) As DataTable
-        Dim madb As New SqlConnection(ConStr)
+        Dim con As New SqlConnection(ConStr)
         Dim cmd As New SqlCommand()
         Dim sda As New SqlDataAdapter
 
-        cmd.Connection = madb
+        cmd.Connection = con
         cmd.CommandType = CommandType.StoredProcedure
         Dim DT As New DataTable()
         Try
@@ -378,7 +378,7 @@ Partial Public Class SalesReportMakerDataAcces
 
         Finally
             cmd.Dispose()
-            madb.Dispose()
+            con.Dispose()
             sda.Dispose()
             DT.Dispose()
         End Try
