@@ -77,40 +77,40 @@ Partial Public Class InvoiceDataAcces
 
             '*********************************** changing quantity when saving new row
             ChangeQuantityDataAcces.ReducingQuantityOfProductOnOpenConniction(oSqlConnection, tra, dtInformation, Store_No, CompID, BranchID)
-            Dim tbln As New DataTable
+            Dim subProductRows As New DataTable
             Dim tbProduct As New DataTable
             Dim y As Integer
-            Dim tblnn As Int32
-            Dim tblncheck As Int32
+            Dim alternativeLineCount As Int32
+            Dim usesAlternatives As Int32
             ' For each item, look for component products first. Only when there are none, fall
-            ' back to alternative products (tblncheck = 1).
+            ' back to alternative products (usesAlternatives = 1).
             For i As Integer = 0 To dtInformation.Rows.Count - 1
-                tblnn = 0
+                alternativeLineCount = 0
                 y = 0
-                tbln.Rows.Clear()
-                tblncheck = 0
-                tbln = RelatedMaterialOfProductDataAcces.GetSubProductOnOpenConniction(oSqlConnection, tra, dtInformation.Rows(i)("P_ID"), CompID, BranchID)
-                If tbln.Rows.Count <= 0 Then
-                    tblncheck = 1
-                    tbln = RelatedMaterialOfProductDataAcces.GetSubProductBarcod_AltratOnOpenConniction(oSqlConnection, tra, dtInformation.Rows(i)("P_ID"), CompID, BranchID)
-                    If tbln.Rows.Count > 0 Then
+                subProductRows.Rows.Clear()
+                usesAlternatives = 0
+                subProductRows = RelatedMaterialOfProductDataAcces.GetSubProductOnOpenConniction(oSqlConnection, tra, dtInformation.Rows(i)("P_ID"), CompID, BranchID)
+                If subProductRows.Rows.Count <= 0 Then
+                    usesAlternatives = 1
+                    subProductRows = RelatedMaterialOfProductDataAcces.GetSubProductBarcod_AltratOnOpenConniction(oSqlConnection, tra, dtInformation.Rows(i)("P_ID"), CompID, BranchID)
+                    If subProductRows.Rows.Count > 0 Then
                         Dim dt As DataTable
                         dt = New DataTable
-                        dt = RelatedMaterialOfProductDataAcces.GetSubProductOnOpenConniction(oSqlConnection, tra, tbln.Rows(0)("P_Barcod"), CompID, BranchID)
+                        dt = RelatedMaterialOfProductDataAcces.GetSubProductOnOpenConniction(oSqlConnection, tra, subProductRows.Rows(0)("P_Barcod"), CompID, BranchID)
                         y = dt.Rows.Count
                         If y = 1 Then
-                            tblnn = 1
+                            alternativeLineCount = 1
                         End If
                     End If
-                    ' When the alternative's base product has several sub products, tblnn counts
+                    ' When the alternative's base product has several sub products, alternativeLineCount counts
                     ' the order lines that have an alternative. The alternative line is recorded
                     ' only when that count equals y. For example, y = 2 with two such lines
                     ' matches.
                     If y > 1 Then
                         For j = 0 To dtInformation.Rows.Count - 1
-                            Dim tblj As DataTable = RelatedMaterialOfProductDataAcces.GetSubProductBarcod_AltratOnOpenConniction(oSqlConnection, tra, dtInformation.Rows(j)("P_ID"), CompID, BranchID)
-                            If tblj.Rows.Count > 0 Then
-                                tblnn = tblnn + 1
+                            Dim lineAlternatives As DataTable = RelatedMaterialOfProductDataAcces.GetSubProductBarcod_AltratOnOpenConniction(oSqlConnection, tra, dtInformation.Rows(j)("P_ID"), CompID, BranchID)
+                            If lineAlternatives.Rows.Count > 0 Then
+                                alternativeLineCount = alternativeLineCount + 1
                             End If
                         Next
                     End If
@@ -120,19 +120,19 @@ Partial Public Class InvoiceDataAcces
                 ' components.
                 ChangeQuantityDataAcces.ReducingManufacturingQtyOfProductOnOpenConniction(oSqlConnection, tra, dtInformation.Rows(i)("Quantity"), dtInformation.Rows(i)("Barcode"))
 
-                If tbln.Rows.Count > 0 Then
+                If subProductRows.Rows.Count > 0 Then
                     Dim dt As New DataTable
-                    For k As Integer = 0 To tbln.Rows.Count - 1
+                    For k As Integer = 0 To subProductRows.Rows.Count - 1
                         ' The component quantity is its per-unit Quntity times the ordered
                         ' quantity, so 0.2 × 3 = 0.6.
-                        GetRelatedMaterialOfProduct(tbln.Rows(k)("Barcod_Altrat"), table_No, tbln.Rows(k)("Quntity") * dtInformation.Rows(i)("Quantity"), Store_No)
-                        If tblncheck = 0 Then
-                            tbProduct = ProductData.SelectProductInformationsAndTaxValue_ByIDOnOpenConniction(oSqlConnection, tra, tbln.Rows(k)("Barcod_Altrat"), CompID, BranchID)
+                        GetRelatedMaterialOfProduct(subProductRows.Rows(k)("Barcod_Altrat"), table_No, subProductRows.Rows(k)("Quntity") * dtInformation.Rows(i)("Quantity"), Store_No)
+                        If usesAlternatives = 0 Then
+                            tbProduct = ProductData.SelectProductInformationsAndTaxValue_ByIDOnOpenConniction(oSqlConnection, tra, subProductRows.Rows(k)("Barcod_Altrat"), CompID, BranchID)
                         Else
-                            tbProduct = ProductData.SelectProductInformationsAndTaxValue_ByIDOnOpenConniction(oSqlConnection, tra, tbln.Rows(k)("P_Barcod"), CompID, BranchID)
+                            tbProduct = ProductData.SelectProductInformationsAndTaxValue_ByIDOnOpenConniction(oSqlConnection, tra, subProductRows.Rows(k)("P_Barcod"), CompID, BranchID)
                         End If
 
-                        If tblncheck = 0 Then
+                        If usesAlternatives = 0 Then
                             If tbProduct.Rows.Count > 0 Then
                                 If tbProduct.Rows(0)("Tax") <> -1 Then
                                     TaxValue = tbProduct.Rows(0)("Tax")
@@ -146,7 +146,7 @@ Partial Public Class InvoiceDataAcces
                             ' A failure here rolls back the whole order.
                             Try
                                 RelatedMaterialOfProductDataAcces.addAltrativProduct(table_No, tbProduct.Rows(0)("P_Barcode"), tbProduct.Rows(0)("P_Unit_No"),
-                                                                                   tbln.Rows(k)("Quntity") * dtInformation.Rows(i)("Quantity"),
+                                                                                   subProductRows.Rows(k)("Quntity") * dtInformation.Rows(i)("Quantity"),
                                                                                       tbProduct.Rows(0)("P_Cost"), TaxValue, True, tbProduct.Rows(0)("P_ADesc"),
                                                                                                            tbProduct.Rows(0)("P_Services"), tbProduct.Rows(0)("P_SubCat_No"),
                                                                                     tbProduct.Rows(0)("P_Price1"), dtInformation.Rows(i)("P_ID"), oSqlConnection, tra, CompID, BranchID)
@@ -160,14 +160,14 @@ Partial Public Class InvoiceDataAcces
                                 ' drops by Quntity × its absolute value, so 0.2 × 5 = 1. Otherwise
                                 ' it drops by Quntity alone.
                                 If Val(dt.Rows(0)(0).ToString) < 0 Then
-                                    ChangeQuantityDataAcces.ReducingQuantityOfProductByBarCodeAndQuantity(tbln.Rows(k)("Barcod_Altrat"), tbln.Rows(k)("Quntity") * Math.Abs(Val(dt.Rows(0)(0).ToString)), oSqlConnection, tra, Store_No, CompID, BranchID)
+                                    ChangeQuantityDataAcces.ReducingQuantityOfProductByBarCodeAndQuantity(subProductRows.Rows(k)("Barcod_Altrat"), subProductRows.Rows(k)("Quntity") * Math.Abs(Val(dt.Rows(0)(0).ToString)), oSqlConnection, tra, Store_No, CompID, BranchID)
                                 Else
-                                    ChangeQuantityDataAcces.ReducingQuantityOfProductByBarCodeAndQuantity(tbln.Rows(k)("Barcod_Altrat"), tbln.Rows(k)("Quntity"), oSqlConnection, tra, Store_No, CompID, BranchID)
+                                    ChangeQuantityDataAcces.ReducingQuantityOfProductByBarCodeAndQuantity(subProductRows.Rows(k)("Barcod_Altrat"), subProductRows.Rows(k)("Quntity"), oSqlConnection, tra, Store_No, CompID, BranchID)
                                 End If
                             Catch ex As Exception
                                 Throw
                             End Try
-                        ElseIf tblncheck = 1 And tblnn = y Then
+                        ElseIf usesAlternatives = 1 And alternativeLineCount = y Then
                             If tbProduct.Rows.Count > 0 Then
                                 If tbProduct.Rows(0)("Tax") <> -1 Then
                                     TaxValue = tbProduct.Rows(0)("Tax")
@@ -181,11 +181,11 @@ Partial Public Class InvoiceDataAcces
                                 ' On the alternative path, the ordered quantity is divided by
                                 ' Quntity, so 6 / 2 = 3 units of the base product.
                                 RelatedMaterialOfProductDataAcces.addAltrativProduct(table_No, tbProduct.Rows(0)("P_Barcode"), tbProduct.Rows(0)("P_Unit_No"),
-                                                                                   dtInformation.Rows(i)("Quantity") / tbln.Rows(k)("Quntity"),
+                                                                                   dtInformation.Rows(i)("Quantity") / subProductRows.Rows(k)("Quntity"),
                                                                                       tbProduct.Rows(0)("P_Cost"), TaxValue, True, tbProduct.Rows(0)("P_ADesc"),
                                                                                    tbProduct.Rows(0)("P_Services"), tbProduct.Rows(0)("P_SubCat_No"),
                                                                                     tbProduct.Rows(0)("P_Price1"), dtInformation.Rows(i)("P_ID"), oSqlConnection, tra, CompID, BranchID)
-                                ChangeQuantityDataAcces.ReducingQuantityOfProductByBarCodeAndQuantity(tbln.Rows(k)("P_Barcod"), dtInformation.Rows(i)("Quantity") / tbln.Rows(k)("Quntity"), oSqlConnection, tra, Store_No, CompID, BranchID)
+                                ChangeQuantityDataAcces.ReducingQuantityOfProductByBarCodeAndQuantity(subProductRows.Rows(k)("P_Barcod"), dtInformation.Rows(i)("Quantity") / subProductRows.Rows(k)("Quntity"), oSqlConnection, tra, Store_No, CompID, BranchID)
                             Catch ex As Exception
                                 Throw
                             End Try
