@@ -365,31 +365,31 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
         Try
             cmd.Connection = Conn
             Conn.Open()
-            Dim remdr1 As SqlDataReader
-            remdr1 = cmd.ExecuteReader()
+            Dim reader As SqlDataReader
+            reader = cmd.ExecuteReader()
             ' When Read finds no row, the three ByRef totals set below are reset to 0, but
             ' TotalReturnsValueWithTax keeps its incoming value.
-            If remdr1.HasRows Then
-                If remdr1.Read Then
+            If reader.HasRows Then
+                If reader.Read Then
                     ' SUM with no GROUP BY always returns one row, even when no returns match. Its
                     ' columns are then NULL, and these checks turn them into 0.
-                    If Not IsDBNull(remdr1.Item(0)) Then
-                        TotalRetuensProfit = remdr1.Item(0).ToString()
+                    If Not IsDBNull(reader.Item(0)) Then
+                        TotalRetuensProfit = reader.Item(0).ToString()
                     Else
                         TotalRetuensProfit = 0
                     End If
-                    If Not IsDBNull(remdr1.Item(1)) Then
-                        TotalReturnsValue = remdr1.Item(1).ToString()
+                    If Not IsDBNull(reader.Item(1)) Then
+                        TotalReturnsValue = reader.Item(1).ToString()
                     Else
                         TotalReturnsValue = 0
                     End If
-                    If Not IsDBNull(remdr1.Item(2)) Then
-                        TotalReturnsValueWithTax = remdr1.Item(2).ToString()
+                    If Not IsDBNull(reader.Item(2)) Then
+                        TotalReturnsValueWithTax = reader.Item(2).ToString()
                     Else
                         TotalReturnsValueWithTax = 0
                     End If
-                    If Not IsDBNull(remdr1.Item(3)) Then
-                        TotalReturnCost = remdr1.Item(3).ToString()
+                    If Not IsDBNull(reader.Item(3)) Then
+                        TotalReturnCost = reader.Item(3).ToString()
                     Else
                         TotalReturnCost = 0
                     End If
