@@ -444,7 +444,7 @@ Public Class PaymentVoucherData
     Public Shared Function ReturnTotalPaymentVoucher(ByVal Driver As Integer, ByVal SDate As Date, ByVal EDate As Date, ByVal IsExternalSupplier As Boolean, ByVal BranchID As Integer)
         Dim sCon As New SqlConnection(ConStr)
         Dim sCom As New SqlCommand
-        Dim ChangeBalnceAdapter As New SqlDataAdapter
+        Dim da As New SqlDataAdapter
         sCom.Connection = sCon
         If IsExternalSupplier = False Then
             ' SUM over no rows still returns one row, holding NULL.
@@ -461,13 +461,13 @@ Public Class PaymentVoucherData
         End If
 
         sCom.CommandTimeout = 222
-        ChangeBalnceAdapter.SelectCommand = sCom
-        Dim CBTable As New DataTable
-        ChangeBalnceAdapter.Fill(CBTable)
+        da.SelectCommand = sCom
+        Dim dt As New DataTable
+        da.Fill(dt)
         sCom.Dispose()
         sCon.Dispose()
-        ChangeBalnceAdapter.Dispose()
-        Return CBTable
+        da.Dispose()
+        Return dt
     End Function
     ''' <summary>
     ''' Totals every voucher paid to the supplier across all companies, branches and both ID ranges.
@@ -476,25 +476,25 @@ Public Class PaymentVoucherData
     Public Shared Function ReturnTotalDeposite(ByVal Supplier As Integer)
         Dim sCon As New SqlConnection(ConStr)
         Dim sCom As New SqlCommand
-        Dim ChangeBalnceAdapter As New SqlDataAdapter
+        Dim da As New SqlDataAdapter
         sCom.Connection = sCon
         sCom.CommandText = " SELECT     SUM(Pymnt_Vouch_Val) AS Value " & _
                            " FROM         Payment_Vouchers " & _
                            " WHERE     (Paid_To = @Supplier) "
         sCom.Parameters.AddWithValue("@Supplier", Supplier)
         sCom.CommandTimeout = 222
-        ChangeBalnceAdapter.SelectCommand = sCom
-        Dim CBTable As New DataTable
-        ChangeBalnceAdapter.Fill(CBTable)
+        da.SelectCommand = sCom
+        Dim dt As New DataTable
+        da.Fill(dt)
         sCom.Dispose()
         sCon.Dispose()
-        ChangeBalnceAdapter.Dispose()
-        Return CBTable
+        da.Dispose()
+        Return dt
     End Function
     Public Shared Function ReturnPaymentTotalDepositeByDate(ByVal Supplier As String, ByVal SDate As Date, ByVal EDate As Date, ByVal IsExternalSupplier As Boolean, ByVal CompID As Integer, ByVal BranchID As Integer)
         Dim sCon As New SqlConnection(ConStr)
         Dim sCom As New SqlCommand
-        Dim ChangeBalnceAdapter As New SqlDataAdapter
+        Dim da As New SqlDataAdapter
         sCom.Connection = sCon
         If IsExternalSupplier = False Then
             ' Here isnull turns an empty sum into 0. The external query below has no such wrap and
@@ -524,13 +524,13 @@ Public Class PaymentVoucherData
         sCom.Parameters.AddWithValue("@SDate", SDate)
         sCom.Parameters.AddWithValue("@EDate", EDate)
         sCom.CommandTimeout = 222
-        ChangeBalnceAdapter.SelectCommand = sCom
-        Dim CBTable As New DataTable
-        ChangeBalnceAdapter.Fill(CBTable)
+        da.SelectCommand = sCom
+        Dim dt As New DataTable
+        da.Fill(dt)
         sCom.Dispose()
         sCon.Dispose()
-        ChangeBalnceAdapter.Dispose()
-        Return CBTable
+        da.Dispose()
+        Return dt
     End Function
     ''' <summary>
     ''' Returns the account of one bank branch, or an empty table when the branch and bank pair does
@@ -611,7 +611,7 @@ Public Class PaymentVoucherData
     Public Shared Function ReturnPaymentAllTotalDepositeByDate(ByVal Supplier As String, ByVal IsExternalSupplier As Boolean, ByVal CompID As Integer, ByVal BranchID As Integer) As Double
         Dim sCon As New SqlConnection(ConStr)
         Dim sCom As New SqlCommand
-        Dim ChangeBalnceAdapter As New SqlDataAdapter
+        Dim da As New SqlDataAdapter
         sCom.Connection = sCon
         If IsExternalSupplier = False Then
             sCom.CommandText = " SELECT     SUM(Pymnt_Vouch_Val) AS Value " & _
@@ -632,18 +632,18 @@ Public Class PaymentVoucherData
             sCom.Parameters.AddWithValue("@Supplier", DBNull.Value)
         End If
         sCom.CommandTimeout = 222
-        ChangeBalnceAdapter.SelectCommand = sCom
-        Dim CBTable As New DataTable
-        ChangeBalnceAdapter.Fill(CBTable)
+        da.SelectCommand = sCom
+        Dim dt As New DataTable
+        da.Fill(dt)
         sCom.Dispose()
         sCon.Dispose()
-        ChangeBalnceAdapter.Dispose()
+        da.Dispose()
         ' SUM without GROUP BY yields exactly one row, which holds NULL when no voucher matched,
         ' so Rows(0) is always present.
-        If IsDBNull(CBTable.Rows(0)("Value")) Then
+        If IsDBNull(dt.Rows(0)("Value")) Then
             Return 0
         Else
-            Return Math.Round(CBTable.Rows(0)("Value"), 3)
+            Return Math.Round(dt.Rows(0)("Value"), 3)
         End If
     End Function
     ''' <summary>
