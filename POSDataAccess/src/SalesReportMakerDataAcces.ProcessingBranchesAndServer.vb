@@ -11,7 +11,7 @@ Partial Public Class SalesReportMakerDataAcces
 
         Dim connection As New SqlConnection(SharedModule.ConStr)
         Dim command As New SqlCommand
-        Dim sqldaHistory = New SqlDataAdapter
+        Dim da = New SqlDataAdapter
         command.Connection = connection
         Dim sql As String = "" & _
              "   SELECT     D_Time AS DelveryTime " & _
@@ -44,7 +44,7 @@ Partial Public Class SalesReportMakerDataAcces
             connection.Close()
             command.Dispose()
             connection.Dispose()
-            sqldaHistory.Dispose()
+            da.Dispose()
         End Try
     End Function
     ''' <summary>
@@ -54,7 +54,7 @@ Partial Public Class SalesReportMakerDataAcces
 
         Dim connection As New SqlConnection(SharedModule.ConStr)
         Dim command As New SqlCommand
-        Dim sqldaHistory = New SqlDataAdapter
+        Dim da = New SqlDataAdapter
         command.Connection = connection
         Dim sql As String = "" & _
              " SELECT * FROM ProcessingType "
@@ -64,8 +64,8 @@ Partial Public Class SalesReportMakerDataAcces
         Dim dtCheck As New DataTable
         Try
             ' Fill opens the closed connection and closes it again, so no explicit Open is needed.
-            sqldaHistory.SelectCommand = command
-            sqldaHistory.Fill(dtCheck)
+            da.SelectCommand = command
+            da.Fill(dtCheck)
 
             ' The Finally block runs after the Return value is taken, so the caller gets the table
             ' disposed below. DataTable.Dispose does not remove its rows or columns.
@@ -76,7 +76,7 @@ Partial Public Class SalesReportMakerDataAcces
         Finally
             command.Dispose()
             connection.Dispose()
-            sqldaHistory.Dispose()
+            da.Dispose()
             dtCheck.Dispose()
         End Try
     End Function
@@ -88,7 +88,7 @@ Partial Public Class SalesReportMakerDataAcces
 
         Dim connection As New SqlConnection(SharedModule.ConStr)
         Dim command As New SqlCommand
-        Dim sqldaHistory = New SqlDataAdapter
+        Dim da = New SqlDataAdapter
         command.Connection = connection
         Dim sql As String = "" & _
              " SELECT * FROM PaymentProcessor where Process_ID=@PaymentProcess_ID "
@@ -98,8 +98,8 @@ Partial Public Class SalesReportMakerDataAcces
         command.CommandTimeout = 6 * 60
         Dim dtCheck As New DataTable
         Try
-            sqldaHistory.SelectCommand = command
-            sqldaHistory.Fill(dtCheck)
+            da.SelectCommand = command
+            da.Fill(dtCheck)
 
             Return dtCheck
 
@@ -108,7 +108,7 @@ Partial Public Class SalesReportMakerDataAcces
         Finally
             command.Dispose()
             connection.Dispose()
-            sqldaHistory.Dispose()
+            da.Dispose()
             dtCheck.Dispose()
         End Try
     End Function
@@ -263,7 +263,7 @@ FROM   MasterInvoice INNER JOIN
 
         Dim connection As New SqlConnection(SharedModule.ConStr)
         Dim command As New SqlCommand
-        Dim sqldaHistory = New SqlDataAdapter
+        Dim da = New SqlDataAdapter
         command.Connection = connection
         Dim sql As String = ""
         sql = " SELECT     Pymnt_Vouch_ID, Pymnt_Vouch_Date, Paid_To, Pymnt_Vouch_Val, Statment, Pymnt_Vouch_Type, Bank_No," & _
@@ -278,9 +278,9 @@ FROM   MasterInvoice INNER JOIN
         command.CommandTimeout = 6 * 60
         Dim dtCheck As New DataTable
         Try
-            sqldaHistory.SelectCommand = command
+            da.SelectCommand = command
 
-            sqldaHistory.Fill(dtCheck)
+            da.Fill(dtCheck)
 
             Return dtCheck
 
@@ -289,7 +289,7 @@ FROM   MasterInvoice INNER JOIN
         Finally
             command.Dispose()
             connection.Dispose()
-            sqldaHistory.Dispose()
+            da.Dispose()
             dtCheck.Dispose()
         End Try
     End Function
@@ -302,7 +302,7 @@ FROM   MasterInvoice INNER JOIN
 
         Dim connection As New SqlConnection(SharedModule.ConStr)
         Dim command As New SqlCommand
-        Dim sqldaHistory = New SqlDataAdapter
+        Dim da = New SqlDataAdapter
         command.Connection = connection
         Dim sql As String = ""
         sql = "select Branch_No,COUNT(Invoice_No) from MasterInvoice group by  Branch_No "
@@ -312,9 +312,9 @@ FROM   MasterInvoice INNER JOIN
         command.CommandTimeout = 6 * 60
         Dim dtCheck As New DataTable
         Try
-            sqldaHistory.SelectCommand = command
+            da.SelectCommand = command
 
-            sqldaHistory.Fill(dtCheck)
+            da.Fill(dtCheck)
 
             Return dtCheck
 
@@ -323,7 +323,7 @@ FROM   MasterInvoice INNER JOIN
         Finally
             command.Dispose()
             connection.Dispose()
-            sqldaHistory.Dispose()
+            da.Dispose()
             dtCheck.Dispose()
         End Try
     End Function
@@ -336,7 +336,7 @@ FROM   MasterInvoice INNER JOIN
 
         Dim connection As New SqlConnection(SharedModule.ConStr)
         Dim command As New SqlCommand
-        Dim sqldaHistory = New SqlDataAdapter
+        Dim da = New SqlDataAdapter
         command.Connection = connection
         Dim sql As String = ""
         sql = "update  MasterInvoice set Branch_No=@Branch_No  where Sell_Time >= @StartData and Sell_Time<=@EndDate"
@@ -358,7 +358,7 @@ FROM   MasterInvoice INNER JOIN
         Finally
             command.Dispose()
             connection.Dispose()
-            sqldaHistory.Dispose()
+            da.Dispose()
 
         End Try
     End Function
