@@ -103,12 +103,10 @@ VALUES (@ProductNo,@StoreNo,@NewQty,@lastcost,@lastcost,@lastcost,@lastcost,@Com
             oSqlCommand.Parameters.AddWithValue("@CompID", Company_No)
             oSqlCommand.Parameters.AddWithValue("@BranchID", BranchNo)
 
-            Dim OI As Integer = 0
             ' ADO.NET refuses to run a command on a connection with a pending local transaction
             ' unless the command carries that transaction.
             oSqlCommand.Transaction = tra
             oSqlCommand.ExecuteNonQuery()
-            OI = 1
             Return True
         Catch ex As Exception
             Throw New Exception("Save Failed")
@@ -204,10 +202,8 @@ END "
 
             oSqlCommand.Parameters.AddWithValue("@CompID", CompID)
             oSqlCommand.Parameters.AddWithValue("@BranchID", BranchNo)
-            Dim OI As Integer = 0
             oSqlCommand.Transaction = tra
             oSqlCommand.ExecuteNonQuery()
-            OI = 1
             Return True
         Catch ex As Exception
             Throw New Exception("Save Failed")
