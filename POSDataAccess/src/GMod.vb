@@ -15,9 +15,7 @@ Module GMod
 
         End If
 
-        Dim x As Integer = CInt(ExecuteScalar(ConStr, CommandType.Text, SQL))
-
-        Return x
+        Return CInt(ExecuteScalar(ConStr, CommandType.Text, SQL))
 
     End Function
 
