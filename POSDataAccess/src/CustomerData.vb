@@ -16,7 +16,7 @@ and CompID=@CompID "
             CMD.Parameters.AddWithValue("@BranchID", BranchID)
             MyConnection.Open()
             If IsDBNull(CMD.ExecuteScalar) Then
-                GetMaxCustID = CInt("0")
+                GetMaxCustID = 0
             Else
                 GetMaxCustID = CInt(CMD.ExecuteScalar)
             End If
