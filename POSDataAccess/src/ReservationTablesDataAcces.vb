@@ -131,7 +131,7 @@ Public Class ReservationTablesDataAcces
             Dim cmd As New SqlCommand
             cmd.Connection = con
             cmd.CommandText = " UPDATE    TableReservation SET  R_EndTime=@R_EndTime WHERE     (R_ID = @R_ID)"
-            If R_EndTimeFunction.ToString.Trim.Length > 0 Then
+            If R_EndTimeFunction.Trim.Length > 0 Then
                 cmd.Parameters.AddWithValue("@R_EndTime", Convert.ToDateTime(R_EndTimeFunction))
             Else
                 cmd.Parameters.AddWithValue("@R_EndTime", DBNull.Value)

@@ -246,7 +246,7 @@ Partial Public Class SalesReportMakerDataAcces
             MyCommand.CommandText = "SP_HoldTable"
             ' @T selects which operation SP_HoldTable runs.
             MyCommand.Parameters.AddWithValue("@T", "GetHoldOrder")
-            If (StarTime.ToString.Trim <> ":") Then
+            If (StarTime.Trim <> ":") Then
                 ' FromDate and ToDate should carry no time of day. A Date turns into text without
                 ' a time only at midnight; otherwise the joined string holds two times and fails
                 ' to parse.
@@ -254,7 +254,7 @@ Partial Public Class SalesReportMakerDataAcces
             Else
                 MyCommand.Parameters.AddWithValue("@StartTime", Convert.ToDateTime(FromDate & " 00:00"))
             End If
-            If (EndTime.ToString.Trim <> ":") Then
+            If (EndTime.Trim <> ":") Then
                 MyCommand.Parameters.AddWithValue("@EndTime", Convert.ToDateTime(ToDate & " " & EndTime))
             Else
                 MyCommand.Parameters.AddWithValue("@EndTime", Convert.ToDateTime(ToDate & " 23:59:59"))

@@ -385,12 +385,12 @@ Partial Public Class SalesReportMakerDataAcces
             Cmd.Parameters.AddWithValue("@T", "Getmaster")
             ' A time of just ":" (no hours or minutes) falls back to midnight for the start and
             ' 23:59:59 for the end, so the range covers whole days.
-            If StarTime.ToString.Trim <> ":" Then
+            If StarTime.Trim <> ":" Then
                 Cmd.Parameters.AddWithValue("@StartTime", Convert.ToDateTime(FromDate.Date & " " & StarTime))
             Else
                 Cmd.Parameters.AddWithValue("@StartTime", Convert.ToDateTime(FromDate.Date & " 00:00"))
             End If
-            If EndTime.ToString.Trim <> ":" Then
+            If EndTime.Trim <> ":" Then
                 Cmd.Parameters.AddWithValue("@EndTime", Convert.ToDateTime(ToDate.Date & " " & EndTime))
             Else
                 Cmd.Parameters.AddWithValue("@EndTime", Convert.ToDateTime(ToDate.Date & " 23:59:59"))
