@@ -211,30 +211,29 @@ Public Class MainCategoryData
      End Try
  End Function
 
- Public Shared Function CheckMainCatChild(ByVal StoreID As Integer, ByVal CompId As Integer, ByVal BranchId As Integer) As Integer
+ Public Shared Function CheckMainCatChild(ByVal MainCatNo As Integer, ByVal CompId As Integer, ByVal BranchId As Integer) As Integer
 
-     Dim CashierValue As Integer
+     Dim ReturnValue As Integer
      Dim Con As New SqlConnection(ConStr)
      Dim objCommand As New SqlCommand
      objCommand.Connection = Con
      objCommand.CommandType = CommandType.StoredProcedure
      objCommand.CommandText = "SP_CheckMainCategoryChild"
 
-     ' The StoreID argument is what goes to @MainCatNo.
-     objCommand.Parameters.AddWithValue("@MainCatNo", StoreID)
-     objCommand.Parameters.AddWithValue("ReturnValue", CashierValue)
+     objCommand.Parameters.AddWithValue("@MainCatNo", MainCatNo)
+     objCommand.Parameters.AddWithValue("ReturnValue", ReturnValue)
      objCommand.Parameters("ReturnValue").Direction = ParameterDirection.ReturnValue
      objCommand.Parameters.AddWithValue("@CompID", CompId)
      objCommand.Parameters.AddWithValue("@BranchID", BranchId)
          Try
              Con.Open()
              objCommand.ExecuteNonQuery()
-             CashierValue = objCommand.Parameters("ReturnValue").Value
-             Return CashierValue
+             ReturnValue = objCommand.Parameters("ReturnValue").Value
+             Return ReturnValue
          Catch ex As Exception
              ' Any failure, including a connection error, reports 1 to the caller.
-             CashierValue = 1
-             Return CashierValue
+             ReturnValue = 1
+             Return ReturnValue
          Finally
              If Con.State = ConnectionState.Open Then
                  Con.Close()
