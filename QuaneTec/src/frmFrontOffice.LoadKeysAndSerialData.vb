@@ -232,12 +232,12 @@ Partial Public Class frmFrontOffice
 
     Public Function ReceiveSerialData() As String
 #Region "ExistFiles"
-        Dim Str1, Str2 As String
+        Dim NowTime, DateFolder As String
         Dim Arr() As String
         Dim Arr2() As String
         'Textfile name Like(Year of date+month+day+time+minutes+sec)
         Dim Day As String
-        ' Each part is padded to two digits so the folder name is yyyyMMdd and Str1 is HHmmss. For
+        ' Each part is padded to two digits so the folder name is yyyyMMdd and NowTime is HHmmss. For
         ' example, hour 9, minute 7 and second 3 give "090703".
         Day = Now.Day
         If Day < 10 Then
@@ -248,7 +248,7 @@ Partial Public Class frmFrontOffice
         If Month < 10 Then
             Month = "0" + Month
         End If
-        Str2 = Now.Year & Month & Day
+        DateFolder = Now.Year & Month & Day
         Dim Hour As String
         Hour = Now.Hour
         If Hour < 10 Then
@@ -264,18 +264,18 @@ Partial Public Class frmFrontOffice
         If Second < 10 Then
             Second = "0" + Second
         End If
-        Str1 = Hour + Minute + Second
+        NowTime = Hour + Minute + Second
 #End Region
 #Region "Select*_*.Dat Files"
         Dim myfiles() As String
-        Dim Str3 As String
+        Dim DatFile As String
         Dim S As String
         Dim SV As String
         Try
             ' A missing date folder throws here, and the catch returns an empty string. A folder
             ' with no .Dat files skips the loop, and the function then returns Nothing rather than
             ' an empty string.
-            myfiles = System.IO.Directory.GetFiles("C:\TMNData\" & Str2 & "\1", "*.Dat")
+            myfiles = System.IO.Directory.GetFiles("C:\TMNData\" & DateFolder & "\1", "*.Dat")
         Catch ex As Exception
 
             SV = ""
@@ -285,17 +285,17 @@ Partial Public Class frmFrontOffice
         ' The last recent file in GetFiles order decides the result. Older files leave an
         ' earlier match in place.
         For Each S In myfiles
-            Str3 = S
+            DatFile = S
             ' GetFiles returns paths that start with the searched folder, so splitting on that
             ' prefix leaves the file name in Arr(1).
-            Arr = Split(Str3, "C:\TMNData\" & Str2 & "\1\")
-            Str3 = Arr(1)
+            Arr = Split(DatFile, "C:\TMNData\" & DateFolder & "\1\")
+            DatFile = Arr(1)
             ' File names must have at least four dash-separated fields, or Arr(3) throws. The
             ' first field is read as a time and the fourth as the phone number.
-            Arr = Split(Str3, "-")
+            Arr = Split(DatFile, "-")
             ' Both sides are turned into seconds since midnight before they are compared, so a
             ' file counts as recent when it is less than nine seconds older than now.
-            If HhmmssToSeconds(Val(Arr(0))) > HhmmssToSeconds(Val(Str1)) - 9 Then
+            If HhmmssToSeconds(Val(Arr(0))) > HhmmssToSeconds(Val(NowTime)) - 9 Then
 
                 ' The "0" prefix is added to the number taken from the file name.
                 SV = "0" & Arr(3)
