@@ -152,11 +152,11 @@ Partial Public Class frm_OrderSecreen4X
             ' 00:10, TimeSpan(1, -40, 0) normalises to 00:20:00.
             If CDate(lblTimer1.Tag) <> Now.Date Then
 
-                Dim dd As TimeSpan = New TimeSpan((Date.Now.Hour + 24) - CDate(Date.Now.ToShortDateString + " " + lblTimer1.Text).Hour, Date.Now.Minute - CDate(Date.Now.ToShortDateString + " " + lblTimer1.Text).Minute, Date.Now.Second - CDate(Date.Now.ToShortDateString + " " + lblTimer1.Text).Second)
-                lblTimeEnd1.Text = dd.ToString
+                Dim Elapsed As TimeSpan = New TimeSpan((Date.Now.Hour + 24) - CDate(Date.Now.ToShortDateString + " " + lblTimer1.Text).Hour, Date.Now.Minute - CDate(Date.Now.ToShortDateString + " " + lblTimer1.Text).Minute, Date.Now.Second - CDate(Date.Now.ToShortDateString + " " + lblTimer1.Text).Second)
+                lblTimeEnd1.Text = Elapsed.ToString
             Else
-                Dim dd As TimeSpan = New TimeSpan(Date.Now.Hour - CDate(Date.Now.ToShortDateString + " " + lblTimer1.Text).Hour, Date.Now.Minute - CDate(Date.Now.ToShortDateString + " " + lblTimer1.Text).Minute, Date.Now.Second - CDate(Date.Now.ToShortDateString + " " + lblTimer1.Text).Second)
-                lblTimeEnd1.Text = dd.ToString
+                Dim Elapsed As TimeSpan = New TimeSpan(Date.Now.Hour - CDate(Date.Now.ToShortDateString + " " + lblTimer1.Text).Hour, Date.Now.Minute - CDate(Date.Now.ToShortDateString + " " + lblTimer1.Text).Minute, Date.Now.Second - CDate(Date.Now.ToShortDateString + " " + lblTimer1.Text).Second)
+                lblTimeEnd1.Text = Elapsed.ToString
             End If
 
             ' The elapsed text is read back as a span. 20 minutes or more turns the slot red:
@@ -174,11 +174,11 @@ Partial Public Class frm_OrderSecreen4X
         If lblTimeEnd2.Visible = True Then
             If CDate(lblTimer2.Tag) <> Now.Date Then
 
-                Dim dd As TimeSpan = New TimeSpan((Date.Now.Hour + 24) - CDate(Date.Now.ToShortDateString + " " + lblTimer2.Text).Hour, Date.Now.Minute - CDate(Date.Now.ToShortDateString + " " + lblTimer2.Text).Minute, Date.Now.Second - CDate(Date.Now.ToShortDateString + " " + lblTimer2.Text).Second)
-                lblTimeEnd2.Text = dd.ToString
+                Dim Elapsed As TimeSpan = New TimeSpan((Date.Now.Hour + 24) - CDate(Date.Now.ToShortDateString + " " + lblTimer2.Text).Hour, Date.Now.Minute - CDate(Date.Now.ToShortDateString + " " + lblTimer2.Text).Minute, Date.Now.Second - CDate(Date.Now.ToShortDateString + " " + lblTimer2.Text).Second)
+                lblTimeEnd2.Text = Elapsed.ToString
             Else
-                Dim dd As TimeSpan = New TimeSpan(Date.Now.Hour - CDate(Date.Now.ToShortDateString + " " + lblTimer2.Text).Hour, Date.Now.Minute - CDate(Date.Now.ToShortDateString + " " + lblTimer2.Text).Minute, Date.Now.Second - CDate(Date.Now.ToShortDateString + " " + lblTimer2.Text).Second)
-                lblTimeEnd2.Text = dd.ToString
+                Dim Elapsed As TimeSpan = New TimeSpan(Date.Now.Hour - CDate(Date.Now.ToShortDateString + " " + lblTimer2.Text).Hour, Date.Now.Minute - CDate(Date.Now.ToShortDateString + " " + lblTimer2.Text).Minute, Date.Now.Second - CDate(Date.Now.ToShortDateString + " " + lblTimer2.Text).Second)
+                lblTimeEnd2.Text = Elapsed.ToString
             End If
 
             If TimeSpan.Parse(lblTimeEnd2.Text).TotalMinutes >= 20 Then
@@ -191,11 +191,11 @@ Partial Public Class frm_OrderSecreen4X
         If lblTimeEnd3.Visible = True Then
             If CDate(lblTimer3.Tag) <> Now.Date Then
 
-                Dim dd As TimeSpan = New TimeSpan((Date.Now.Hour + 24) - CDate(Date.Now.ToShortDateString + " " + lblTimer3.Text).Hour, Date.Now.Minute - CDate(Date.Now.ToShortDateString + " " + lblTimer3.Text).Minute, Date.Now.Second - CDate(Date.Now.ToShortDateString + " " + lblTimer3.Text).Second)
-                lblTimeEnd3.Text = dd.ToString
+                Dim Elapsed As TimeSpan = New TimeSpan((Date.Now.Hour + 24) - CDate(Date.Now.ToShortDateString + " " + lblTimer3.Text).Hour, Date.Now.Minute - CDate(Date.Now.ToShortDateString + " " + lblTimer3.Text).Minute, Date.Now.Second - CDate(Date.Now.ToShortDateString + " " + lblTimer3.Text).Second)
+                lblTimeEnd3.Text = Elapsed.ToString
             Else
-                Dim dd As TimeSpan = New TimeSpan(Date.Now.Hour - CDate(Date.Now.ToShortDateString + " " + lblTimer3.Text).Hour, Date.Now.Minute - CDate(Date.Now.ToShortDateString + " " + lblTimer3.Text).Minute, Date.Now.Second - CDate(Date.Now.ToShortDateString + " " + lblTimer3.Text).Second)
-                lblTimeEnd3.Text = dd.ToString
+                Dim Elapsed As TimeSpan = New TimeSpan(Date.Now.Hour - CDate(Date.Now.ToShortDateString + " " + lblTimer3.Text).Hour, Date.Now.Minute - CDate(Date.Now.ToShortDateString + " " + lblTimer3.Text).Minute, Date.Now.Second - CDate(Date.Now.ToShortDateString + " " + lblTimer3.Text).Second)
+                lblTimeEnd3.Text = Elapsed.ToString
             End If
 
             If TimeSpan.Parse(lblTimeEnd3.Text).TotalMinutes >= 20 Then
@@ -209,11 +209,11 @@ Partial Public Class frm_OrderSecreen4X
         If lblTimeEnd4.Visible = True Then
             If CDate(lblTimer4.Tag) <> Now.Date Then
 
-                Dim dd As TimeSpan = New TimeSpan((Date.Now.Hour + 24) - CDate(Date.Now.ToShortDateString + " " + lblTimer4.Text).Hour, Date.Now.Minute - CDate(Date.Now.ToShortDateString + " " + lblTimer4.Text).Minute, Date.Now.Second - CDate(Date.Now.ToShortDateString + " " + lblTimer4.Text).Second)
-                lblTimeEnd4.Text = dd.ToString
+                Dim Elapsed As TimeSpan = New TimeSpan((Date.Now.Hour + 24) - CDate(Date.Now.ToShortDateString + " " + lblTimer4.Text).Hour, Date.Now.Minute - CDate(Date.Now.ToShortDateString + " " + lblTimer4.Text).Minute, Date.Now.Second - CDate(Date.Now.ToShortDateString + " " + lblTimer4.Text).Second)
+                lblTimeEnd4.Text = Elapsed.ToString
             Else
-                Dim dd As TimeSpan = New TimeSpan(Date.Now.Hour - CDate(Date.Now.ToShortDateString + " " + lblTimer4.Text).Hour, Date.Now.Minute - CDate(Date.Now.ToShortDateString + " " + lblTimer4.Text).Minute, Date.Now.Second - CDate(Date.Now.ToShortDateString + " " + lblTimer4.Text).Second)
-                lblTimeEnd4.Text = dd.ToString
+                Dim Elapsed As TimeSpan = New TimeSpan(Date.Now.Hour - CDate(Date.Now.ToShortDateString + " " + lblTimer4.Text).Hour, Date.Now.Minute - CDate(Date.Now.ToShortDateString + " " + lblTimer4.Text).Minute, Date.Now.Second - CDate(Date.Now.ToShortDateString + " " + lblTimer4.Text).Second)
+                lblTimeEnd4.Text = Elapsed.ToString
             End If
 
             If TimeSpan.Parse(lblTimeEnd4.Text).TotalMinutes >= 20 Then
@@ -226,11 +226,11 @@ Partial Public Class frm_OrderSecreen4X
         If lblTimeEnd5.Visible = True Then
             If CDate(lblTimer5.Tag) <> Now.Date Then
 
-                Dim dd As TimeSpan = New TimeSpan((Date.Now.Hour + 24) - CDate(Date.Now.ToShortDateString + " " + lblTimer5.Text).Hour, Date.Now.Minute - CDate(Date.Now.ToShortDateString + " " + lblTimer5.Text).Minute, Date.Now.Second - CDate(Date.Now.ToShortDateString + " " + lblTimer5.Text).Second)
-                lblTimeEnd5.Text = dd.ToString
+                Dim Elapsed As TimeSpan = New TimeSpan((Date.Now.Hour + 24) - CDate(Date.Now.ToShortDateString + " " + lblTimer5.Text).Hour, Date.Now.Minute - CDate(Date.Now.ToShortDateString + " " + lblTimer5.Text).Minute, Date.Now.Second - CDate(Date.Now.ToShortDateString + " " + lblTimer5.Text).Second)
+                lblTimeEnd5.Text = Elapsed.ToString
             Else
-                Dim dd As TimeSpan = New TimeSpan(Date.Now.Hour - CDate(Date.Now.ToShortDateString + " " + lblTimer5.Text).Hour, Date.Now.Minute - CDate(Date.Now.ToShortDateString + " " + lblTimer5.Text).Minute, Date.Now.Second - CDate(Date.Now.ToShortDateString + " " + lblTimer5.Text).Second)
-                lblTimeEnd5.Text = dd.ToString
+                Dim Elapsed As TimeSpan = New TimeSpan(Date.Now.Hour - CDate(Date.Now.ToShortDateString + " " + lblTimer5.Text).Hour, Date.Now.Minute - CDate(Date.Now.ToShortDateString + " " + lblTimer5.Text).Minute, Date.Now.Second - CDate(Date.Now.ToShortDateString + " " + lblTimer5.Text).Second)
+                lblTimeEnd5.Text = Elapsed.ToString
             End If
 
             If TimeSpan.Parse(lblTimeEnd5.Text).TotalMinutes >= 20 Then
@@ -244,11 +244,11 @@ Partial Public Class frm_OrderSecreen4X
         If lblTimeEnd6.Visible = True Then
             If CDate(lblTimer6.Tag) <> Now.Date Then
 
-                Dim dd As TimeSpan = New TimeSpan((Date.Now.Hour + 24) - CDate(Date.Now.ToShortDateString + " " + lblTimer6.Text).Hour, Date.Now.Minute - CDate(Date.Now.ToShortDateString + " " + lblTimer6.Text).Minute, Date.Now.Second - CDate(Date.Now.ToShortDateString + " " + lblTimer6.Text).Second)
-                lblTimeEnd6.Text = dd.ToString
+                Dim Elapsed As TimeSpan = New TimeSpan((Date.Now.Hour + 24) - CDate(Date.Now.ToShortDateString + " " + lblTimer6.Text).Hour, Date.Now.Minute - CDate(Date.Now.ToShortDateString + " " + lblTimer6.Text).Minute, Date.Now.Second - CDate(Date.Now.ToShortDateString + " " + lblTimer6.Text).Second)
+                lblTimeEnd6.Text = Elapsed.ToString
             Else
-                Dim dd As TimeSpan = New TimeSpan(Date.Now.Hour - CDate(Date.Now.ToShortDateString + " " + lblTimer6.Text).Hour, Date.Now.Minute - CDate(Date.Now.ToShortDateString + " " + lblTimer6.Text).Minute, Date.Now.Second - CDate(Date.Now.ToShortDateString + " " + lblTimer6.Text).Second)
-                lblTimeEnd6.Text = dd.ToString
+                Dim Elapsed As TimeSpan = New TimeSpan(Date.Now.Hour - CDate(Date.Now.ToShortDateString + " " + lblTimer6.Text).Hour, Date.Now.Minute - CDate(Date.Now.ToShortDateString + " " + lblTimer6.Text).Minute, Date.Now.Second - CDate(Date.Now.ToShortDateString + " " + lblTimer6.Text).Second)
+                lblTimeEnd6.Text = Elapsed.ToString
             End If
 
             If TimeSpan.Parse(lblTimeEnd6.Text).TotalMinutes >= 20 Then
@@ -262,11 +262,11 @@ Partial Public Class frm_OrderSecreen4X
         If lblTimeEnd7.Visible = True Then
             If CDate(lblTimer7.Tag) <> Now.Date Then
 
-                Dim dd As TimeSpan = New TimeSpan((Date.Now.Hour + 24) - CDate(Date.Now.ToShortDateString + " " + lblTimer7.Text).Hour, Date.Now.Minute - CDate(Date.Now.ToShortDateString + " " + lblTimer7.Text).Minute, Date.Now.Second - CDate(Date.Now.ToShortDateString + " " + lblTimer7.Text).Second)
-                lblTimeEnd7.Text = dd.ToString
+                Dim Elapsed As TimeSpan = New TimeSpan((Date.Now.Hour + 24) - CDate(Date.Now.ToShortDateString + " " + lblTimer7.Text).Hour, Date.Now.Minute - CDate(Date.Now.ToShortDateString + " " + lblTimer7.Text).Minute, Date.Now.Second - CDate(Date.Now.ToShortDateString + " " + lblTimer7.Text).Second)
+                lblTimeEnd7.Text = Elapsed.ToString
             Else
-                Dim dd As TimeSpan = New TimeSpan(Date.Now.Hour - CDate(Date.Now.ToShortDateString + " " + lblTimer7.Text).Hour, Date.Now.Minute - CDate(Date.Now.ToShortDateString + " " + lblTimer7.Text).Minute, Date.Now.Second - CDate(Date.Now.ToShortDateString + " " + lblTimer7.Text).Second)
-                lblTimeEnd7.Text = dd.ToString
+                Dim Elapsed As TimeSpan = New TimeSpan(Date.Now.Hour - CDate(Date.Now.ToShortDateString + " " + lblTimer7.Text).Hour, Date.Now.Minute - CDate(Date.Now.ToShortDateString + " " + lblTimer7.Text).Minute, Date.Now.Second - CDate(Date.Now.ToShortDateString + " " + lblTimer7.Text).Second)
+                lblTimeEnd7.Text = Elapsed.ToString
             End If
 
             If TimeSpan.Parse(lblTimeEnd7.Text).TotalMinutes >= 20 Then
@@ -279,11 +279,11 @@ Partial Public Class frm_OrderSecreen4X
         If lblTimeEnd8.Visible = True Then
             If CDate(lblTimer8.Tag) <> Now.Date Then
 
-                Dim dd As TimeSpan = New TimeSpan((Date.Now.Hour + 24) - CDate(Date.Now.ToShortDateString + " " + lblTimer8.Text).Hour, Date.Now.Minute - CDate(Date.Now.ToShortDateString + " " + lblTimer8.Text).Minute, Date.Now.Second - CDate(Date.Now.ToShortDateString + " " + lblTimer8.Text).Second)
-                lblTimeEnd8.Text = dd.ToString
+                Dim Elapsed As TimeSpan = New TimeSpan((Date.Now.Hour + 24) - CDate(Date.Now.ToShortDateString + " " + lblTimer8.Text).Hour, Date.Now.Minute - CDate(Date.Now.ToShortDateString + " " + lblTimer8.Text).Minute, Date.Now.Second - CDate(Date.Now.ToShortDateString + " " + lblTimer8.Text).Second)
+                lblTimeEnd8.Text = Elapsed.ToString
             Else
-                Dim dd As TimeSpan = New TimeSpan(Date.Now.Hour - CDate(Date.Now.ToShortDateString + " " + lblTimer8.Text).Hour, Date.Now.Minute - CDate(Date.Now.ToShortDateString + " " + lblTimer8.Text).Minute, Date.Now.Second - CDate(Date.Now.ToShortDateString + " " + lblTimer8.Text).Second)
-                lblTimeEnd8.Text = dd.ToString
+                Dim Elapsed As TimeSpan = New TimeSpan(Date.Now.Hour - CDate(Date.Now.ToShortDateString + " " + lblTimer8.Text).Hour, Date.Now.Minute - CDate(Date.Now.ToShortDateString + " " + lblTimer8.Text).Minute, Date.Now.Second - CDate(Date.Now.ToShortDateString + " " + lblTimer8.Text).Second)
+                lblTimeEnd8.Text = Elapsed.ToString
             End If
 
             If TimeSpan.Parse(lblTimeEnd8.Text).TotalMinutes >= 20 Then
