@@ -534,7 +534,7 @@ Partial Public Class frm_Products
 
             dtAll = POSBuissnes.Product.GetAllProdectNotCreatedbyQty(CompID, cmbBranches.SelectedValue)
         End If
-        Dim temp As String = ""
+        Dim PhoneText As String = ""
         If dtAll.Rows.Count > 0 Then
 
             For i As Integer = 0 To dtAll.Rows.Count - 1
@@ -543,15 +543,15 @@ Partial Public Class frm_Products
                 ' quantities 3 and 5 make 8 print calls, and a quantity of zero or less prints
                 ' nothing for that product.
                 For k As Object = 1 To dtAll.Rows(i).Item("P_Current_Qnty")
-                    ' temp is set only here and never cleared, so once set, the "Tel : " text
+                    ' PhoneText is set only here and never cleared, so once set, the "Tel : " text
                     ' carries over to every later label in this run.
                     If (cb_PrintPhoneNo.Checked = True And txtPhoneNo.Text.Trim <> "") Then
 
-                        temp = "Tel : " + txtPhoneNo.Text
+                        PhoneText = "Tel : " + txtPhoneNo.Text
 
                     End If
                     ' Passes the length of the barcode field, not of the product's own barcode.
-                    POSBuissnes.PrintCrystalReport.ProductBarcodeCR(dtAll.Rows(i).Item("P_Barcode"), txtCompanyName.Text, temp, txtNote.Text, txtQtyPrint.Text, txtP_Barcode.Text.Length, CompID, cmbBranches.SelectedValue)
+                    POSBuissnes.PrintCrystalReport.ProductBarcodeCR(dtAll.Rows(i).Item("P_Barcode"), txtCompanyName.Text, PhoneText, txtNote.Text, txtQtyPrint.Text, txtP_Barcode.Text.Length, CompID, cmbBranches.SelectedValue)
 
                 Next
 
