@@ -111,7 +111,7 @@ Partial Public Class frmPayment2
         ' minus the food-stamp rows, e.g. EBT 30 and 10 paid gives 20.
         If Val(Total.Text) = 0 Then
             CreateDT()
-            DtMultiPayment.Rows.Add(DtMultiPayment.Rows.Count + 1, cmbcreditCardType.SelectedValue, Txt_payment.Text.ToString(), cmbcreditCardType.Text, isDebit, False)
+            DtMultiPayment.Rows.Add(DtMultiPayment.Rows.Count + 1, cmbcreditCardType.SelectedValue, Txt_payment.Text, cmbcreditCardType.Text, isDebit, False)
             ' '11' is the stored value of PaymentsTypes.FoodStamp, so renumbering the enum breaks
             ' this filter.
             Txt_payment.Text = CType((Val(lbl_TotalEBT.Text) - Val(DtMultiPayment.Compute("Sum(PayValue)", "PaymentType='11'").ToString())), String)
@@ -121,7 +121,7 @@ Partial Public Class frmPayment2
 
             CreateDT()
             If (cmbcreditCardType.SelectedValue = PaymentsTypes.FoodStamp) Then
-                DtMultiPayment.Rows.Add(DtMultiPayment.Rows.Count + 1, cmbcreditCardType.SelectedValue, Txt_payment.Text.ToString(), cmbcreditCardType.Text, isDebit, False)
+                DtMultiPayment.Rows.Add(DtMultiPayment.Rows.Count + 1, cmbcreditCardType.SelectedValue, Txt_payment.Text, cmbcreditCardType.Text, isDebit, False)
                 ' Compute returns DBNull when no row matches, which is why the sum defaults to 0.
                 Dim ObjSum = DtMultiPayment.Compute("Sum(PayValue)", "PaymentType<>'11'")
                 Dim nPayValue As Decimal = 0
