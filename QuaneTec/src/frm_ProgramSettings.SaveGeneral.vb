@@ -104,7 +104,7 @@ Partial Public Class frm_ProgramSettings
             openCashPassword = txtopenCashPassword.Text
 
             ' The discount is stored as raw text with no numeric check.
-            descountValue = txtDescountValue.Text.ToString
+            descountValue = txtDescountValue.Text
 
             ' Each key is saved by its own call. An exception in any call skips the later keys,
             ' the two globals below and the success message.
