@@ -506,7 +506,6 @@ Partial Public Class frmFrontOffice
                         If IsPriceScale Then
                             If Me.tbBarCode.Text.Substring(1, 7) <> "0000000" Then
                                 Dim dQty = (CDbl(Me.tbBarCode.Text.Trim.Substring(7, 5) * 0.01) / Val((dtInformation(0).Item("SaleProduct").ToString)))
-                                Dim s2 As String = Me.tbBarCode.Text.Substring(7, 5)
                                 QtyOfBarcode = dQty.ToString("N3")
                             Else
                                 dtInformation(0).Item("P_Price1") = (CDbl(Me.tbBarCode.Text.Trim.Substring(7, 5) * 0.01)) / (dtInformation(0).Item("P_Tax") + 1)
