@@ -266,7 +266,7 @@ Partial Public Class frmFrontOffice
 
                     Case 3
                         If dtsAllTable.Tables(0).Rows.Count > 0 Then
-                            Dim xValue = ""
+                            Dim ShortageFlag = ""
                             For k As Integer = 0 To dtsAllTable.Tables(0).Rows.Count - 1
                                 Dim dtP_Info As DataTable = Product.SelectQtyFromAlternative(dtsAllTable.Tables(0).Rows(k)("P_ID"))
                                 If dtP_Info.Rows.Count > 0 Then
@@ -275,11 +275,11 @@ Partial Public Class frmFrontOffice
                                         ' The flag is set when any component would need more than
                                         ' its stock. For example, 5 units made with 2 per unit
                                         ' needs 10; with only 8 in stock, the flag is set.
-                                        If Val(dtsAllTable.Tables(0).Rows(k)("Quantity")) * Val(dtP_Info.Rows(k2)("Quntity")) > Val(dtP_Info.Rows(k2)("P_Current_Qnty")) Then xValue = "1"
+                                        If Val(dtsAllTable.Tables(0).Rows(k)("Quantity")) * Val(dtP_Info.Rows(k2)("Quntity")) > Val(dtP_Info.Rows(k2)("P_Current_Qnty")) Then ShortageFlag = "1"
                                     Next
                                 End If
                             Next
-                            If xValue <> "" Then
+                            If ShortageFlag <> "" Then
                                 ' Answering No stops here, before anything is saved or reset. Yes
                                 ' goes on with the shortage.
                                 If MessageBox.Show(SharedFunction.ChangeMessages("Thereisquantitynotenoughtocompleteproductionsdoyouwanttocontinue"), "", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign) = Windows.Forms.DialogResult.No Then
