@@ -164,21 +164,21 @@ Partial Public Class frmPurchase
 
                     Using FormTypeMony As New frm_EnterPrice
                         FormTypeMony.ShowDialog()
-                        Dim x As String = FormTypeMony.returnVlue.ToString
+                        Dim EnteredPrice As String = FormTypeMony.returnVlue.ToString
                         ' A non-positive entry stops the add. Totals are refreshed and no row is
                         ' added.
-                        If x > 0 Then
+                        If EnteredPrice > 0 Then
 
                             If cmbInvoiceTax.SelectedIndex = 0 Then
                                 ' The entered amount is taken as tax-inclusive and the tax is
                                 ' removed. For example, 115 with P_Tax 0.15 gives 100.
                                 If chkCostWithOutTax.Checked Then
-                                    ProductPrice = x / (1 + dt(0).Item("P_Tax"))
+                                    ProductPrice = EnteredPrice / (1 + dt(0).Item("P_Tax"))
                                 Else
-                                    ProductPrice = x
+                                    ProductPrice = EnteredPrice
                                 End If
                             Else
-                                ProductPrice = x
+                                ProductPrice = EnteredPrice
                             End If
 
 
