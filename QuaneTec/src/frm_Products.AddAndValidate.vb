@@ -200,10 +200,10 @@ Partial Public Class frm_Products
 
 			lbl_SaveDone.Visible = True
 			lbl_AddAnotherProduct.Visible = True
-			Dim mm As String
+			Dim PrintQty As String
 			Dim TelNo As String
 
-			mm = Val(txtP_CurrentQty.Text)
+			PrintQty = Val(txtP_CurrentQty.Text)
 			TelNo = ""
 
 			If withoutMsg = False Then
@@ -219,7 +219,7 @@ Partial Public Class frm_Products
 						If cb_PrintPhoneNo.Checked = True And txtPhoneNo.Text.Trim <> "" Then
 							TelNo = "Tel :  " & txtPhoneNo.Text
 						End If
-						Call PrintCrystalReport.ProductBarcodeCR(BarcodeTest.Text, txtCompanyName.Text, TelNo, txtNote.Text, mm, txtP_Barcode.Text.Length, CompID, LocalBranchNo)
+						Call PrintCrystalReport.ProductBarcodeCR(BarcodeTest.Text, txtCompanyName.Text, TelNo, txtNote.Text, PrintQty, txtP_Barcode.Text.Length, CompID, LocalBranchNo)
 					End If
 				Else
 					Dim fmsg As New frm_Msg(ChangeMessages("SaveComplitedSuccesfully"), False, 0)
@@ -231,7 +231,7 @@ Partial Public Class frm_Products
 						If cb_PrintPhoneNo.Checked = True And txtPhoneNo.Text.Trim <> "" Then
 							TelNo = "Tel : " & txtPhoneNo.Text
 						End If
-						Call PrintCrystalReport.ProductBarcodeCR(BarcodeTest.Text, txtCompanyName.Text, TelNo, txtNote.Text, mm, txtP_Barcode.Text.Length, CompID, LocalBranchNo)
+						Call PrintCrystalReport.ProductBarcodeCR(BarcodeTest.Text, txtCompanyName.Text, TelNo, txtNote.Text, PrintQty, txtP_Barcode.Text.Length, CompID, LocalBranchNo)
 					End If
 				End If
 			Else
@@ -239,7 +239,7 @@ Partial Public Class frm_Products
 					If cb_PrintPhoneNo.Checked = True And txtPhoneNo.Text.Trim <> "" Then
 						TelNo = "Tel : " & txtPhoneNo.Text
 					End If
-					Call PrintCrystalReport.ProductBarcodeCR(BarcodeTest.Text, txtCompanyName.Text, TelNo, txtNote.Text, mm, txtP_Barcode.Text.Length, CompID, LocalBranchNo)
+					Call PrintCrystalReport.ProductBarcodeCR(BarcodeTest.Text, txtCompanyName.Text, TelNo, txtNote.Text, PrintQty, txtP_Barcode.Text.Length, CompID, LocalBranchNo)
 				End If
 			End If
 			'---------------------------
