@@ -402,19 +402,19 @@ Partial Public Class frm_salesreportmaker
             ' switched back after the dialog closes.
             If AllowToClick Then
                 AllowToClick = Not (AllowToClick)
-                Dim c As New frmCrystal_ReportsViewer
+                Dim ReportView As New frmCrystal_ReportsViewer
 
                 ' SalePriceType 1 uses the report with returns. Otherwise delivery is passed with
                 ' tax added: DeliveryValue 10 with DeliveryTaxPer 15 gives 11.5.
                 If SalePriceType = 1 Then
-                    c.r = POSBuissnes.PrintCrystalReport.FillTheCrystal_TotalSalesAndReturnsByPaymentsType(dtpStartDate.Value.ToShortDateString, dtpEndDate.Value.ToShortDateString, cmdCashier.SelectedValue, cmdPoints.SelectedValue, mtbStartTime.Text.Trim, mtbEndTime.Text.Trim, TotalReturnsValueWithTax, DeliveryValue, lblExpenses.Text, CalDelValWithSalesReport, CalDelCostWithSalesReport, CompanyIncludeTax, lblGiftTotalValue.Text, cmdCashier.Text, lblBeginValue.Text, lblPointValue.Text, lblGiftCard.Text, Val(lblReceipts.Text), Val(lbl_ReceiptsCheck.Text), cmd_Branch.SelectedValue, DeliveryCost, "0", "0")
+                    ReportView.r = POSBuissnes.PrintCrystalReport.FillTheCrystal_TotalSalesAndReturnsByPaymentsType(dtpStartDate.Value.ToShortDateString, dtpEndDate.Value.ToShortDateString, cmdCashier.SelectedValue, cmdPoints.SelectedValue, mtbStartTime.Text.Trim, mtbEndTime.Text.Trim, TotalReturnsValueWithTax, DeliveryValue, lblExpenses.Text, CalDelValWithSalesReport, CalDelCostWithSalesReport, CompanyIncludeTax, lblGiftTotalValue.Text, cmdCashier.Text, lblBeginValue.Text, lblPointValue.Text, lblGiftCard.Text, Val(lblReceipts.Text), Val(lbl_ReceiptsCheck.Text), cmd_Branch.SelectedValue, DeliveryCost, "0", "0")
                 Else
-                    c.r = POSBuissnes.PrintCrystalReport.FillTheCrystal_TotalSalesByPaymentsType(dtpStartDate.Value.ToShortDateString, dtpEndDate.Value.ToShortDateString, cmdCashier.SelectedValue, cmdPoints.SelectedValue, mtbStartTime.Text.Trim, mtbEndTime.Text.Trim, TotalReturnsValueWithTax, DeliveryValue * (1 + (DeliveryTaxPer / 100)), lblExpenses.Text, CalDelValWithSalesReport, CalDelCostWithSalesReport, CompanyIncludeTax, lblGiftTotalValue.Text, cmdCashier.Text, lblBeginValue.Text, lblPointValue.Text, lblGiftCard.Text, Val(lblReceipts.Text), Val(lbl_ReceiptsCheck.Text), cmd_Branch.SelectedValue, DeliveryCost, TotalVisitors, AvgConPerson, 0, 0)
+                    ReportView.r = POSBuissnes.PrintCrystalReport.FillTheCrystal_TotalSalesByPaymentsType(dtpStartDate.Value.ToShortDateString, dtpEndDate.Value.ToShortDateString, cmdCashier.SelectedValue, cmdPoints.SelectedValue, mtbStartTime.Text.Trim, mtbEndTime.Text.Trim, TotalReturnsValueWithTax, DeliveryValue * (1 + (DeliveryTaxPer / 100)), lblExpenses.Text, CalDelValWithSalesReport, CalDelCostWithSalesReport, CompanyIncludeTax, lblGiftTotalValue.Text, cmdCashier.Text, lblBeginValue.Text, lblPointValue.Text, lblGiftCard.Text, Val(lblReceipts.Text), Val(lbl_ReceiptsCheck.Text), cmd_Branch.SelectedValue, DeliveryCost, TotalVisitors, AvgConPerson, 0, 0)
                 End If
 
 
-                c.ShowDialog()
-                c.Dispose()
+                ReportView.ShowDialog()
+                ReportView.Dispose()
 
                 AllowToClick = Not (AllowToClick)
 
@@ -433,11 +433,11 @@ Partial Public Class frm_salesreportmaker
         Dim Rpoerfrm As New frmCrystal_ReportsViewer
         Dim dt As New DataTable
         dt = POSBuissnes.SalesReportMaker.printtaxreport(dtpStartDate.Value.ToShortDateString, dtpEndDate.Value.ToShortDateString, "00:00", "23:59", -1)
-        Dim c As New frmCrystal_ReportsViewer
-        c.r = POSBuissnes.PrintCrystalReport.printtaxWithInv(dtpStartDate.Value.ToShortDateString, dtpEndDate.Value.ToShortDateString, mtbStartTime.Text.Trim(), mtbEndTime.Text.Trim(), -1)
+        Dim ReportView As New frmCrystal_ReportsViewer
+        ReportView.r = POSBuissnes.PrintCrystalReport.printtaxWithInv(dtpStartDate.Value.ToShortDateString, dtpEndDate.Value.ToShortDateString, mtbStartTime.Text.Trim(), mtbEndTime.Text.Trim(), -1)
 
-        c.ShowDialog()
-        c.Dispose()
+        ReportView.ShowDialog()
+        ReportView.Dispose()
 
         AllowToClick = Not (AllowToClick)
 
@@ -448,13 +448,13 @@ Partial Public Class frm_salesreportmaker
 
                 AllowToClick = Not (AllowToClick)
 
-                Dim c As New frmCrystal_ReportsViewer
+                Dim ReportView As New frmCrystal_ReportsViewer
 
-                c.r = POSBuissnes.PrintCrystalReport.printtaxReturn(dtpStartDate.Value.ToShortDateString, dtpEndDate.Value.ToShortDateString, mtbStartTime.Text.Trim(), mtbEndTime.Text.Trim(), -1)
+                ReportView.r = POSBuissnes.PrintCrystalReport.printtaxReturn(dtpStartDate.Value.ToShortDateString, dtpEndDate.Value.ToShortDateString, mtbStartTime.Text.Trim(), mtbEndTime.Text.Trim(), -1)
                 ' Prints straight to the printer without a preview: one copy, collated, pages 1 to
                 ' 100000, which in practice means every page.
-                c.r.PrintToPrinter(1, True, 1, 100000)
-                c.Dispose()
+                ReportView.r.PrintToPrinter(1, True, 1, 100000)
+                ReportView.Dispose()
 
                 AllowToClick = Not (AllowToClick)
 
@@ -526,11 +526,11 @@ Partial Public Class frm_salesreportmaker
     End Sub
 
     Private Sub Button1_Click_2(sender As Object, e As EventArgs) Handles btn_taxOld.Click
-        Dim c As New frmCrystal_ReportsViewer
+        Dim ReportView As New frmCrystal_ReportsViewer
 
-        c.r = POSBuissnes.PrintCrystalReport.printtax(dtpStartDate.Value.ToShortDateString, dtpEndDate.Value.ToShortDateString, mtbStartTime.Text.Trim(), mtbEndTime.Text.Trim(), -1)
-        c.ShowDialog()
-        c.Dispose()
+        ReportView.r = POSBuissnes.PrintCrystalReport.printtax(dtpStartDate.Value.ToShortDateString, dtpEndDate.Value.ToShortDateString, mtbStartTime.Text.Trim(), mtbEndTime.Text.Trim(), -1)
+        ReportView.ShowDialog()
+        ReportView.Dispose()
 
     End Sub
 
