@@ -4179,7 +4179,7 @@ BEGIN
     SELECT @subCatID;
 END
 GO
--- Stock of one item per store: quantity in, out and the balance (ProductData.7, reports).
+-- Stock of one item per store: quantity in, out and the balance (ProductData.BalancesAndPriceUpdates, reports).
 CREATE PROCEDURE [dbo].[SP_GetItemBalance] @ItemNo nvarchar(50) = NULL, @CompID int = NULL, @BranchID int = NULL
 AS
 BEGIN
@@ -5512,7 +5512,7 @@ BEGIN
 END
 GO
 -- Sales per item and per tax rate when the report is not grouped by average
--- (SalesReportMakerDataAcces.25: the other branch of ChkGroupSales).
+-- (SalesReportMakerDataAcces.GroupSalesSummaryAndTotals: the other branch of ChkGroupSales).
 CREATE PROCEDURE [dbo].[SP_Select_TotalSales]
     @StartDate datetime = NULL, @EndDate datetime = NULL, @BranchNo int = -1, @Tax_Per float = -1, @SubCate int = -1
 AS
@@ -5560,8 +5560,8 @@ BEGIN
 END
 GO
 
--- Tables and columns that 006's Hold_Table_DataAcces, SecurityData, CustomerData.2 and
--- ProductData.11 read and write (held orders, purchase holds, table settings, licence history,
+-- Tables and columns that 006's Hold_Table_DataAcces, SecurityData, CustomerData.TreeAndPointCards and
+-- ProductData.ScaleTableAndAlternatives read and write (held orders, purchase holds, table settings, licence history,
 -- customer tree, excluded items).
 ALTER TABLE [dbo].[Hold_Table] ADD [VisitorNo] int NULL DEFAULT 0;
 GO
