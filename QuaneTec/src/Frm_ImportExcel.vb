@@ -74,7 +74,7 @@ Public Class Frm_ImportExcel
 
         Dim i, x As Integer
         Dim ListOfLabels As New List(Of Label)
-        Dim xxwa As Integer = 1
+        Dim secondRowColumn As Integer = 1
 
         For i = Me.Controls.Count - 1 To 0 Step -1
             If Me.Controls(i).Name.StartsWith("MyLabel") OrElse Me.Controls(i).Name.StartsWith("MyCombo") Then
@@ -97,10 +97,10 @@ Public Class Frm_ImportExcel
                 lbl.Location = New Point(x, 482)
             Else
                 ' Once a position reaches the form width, the remaining pairs go on a second row.
-                ' xxwa counts from 1 there, giving x = 24, then 148.
-                MyCombo.Location = New Point(24 * xxwa + (xxwa - 1) * lbl.Width, 555)
-                lbl.Location = New Point(24 * xxwa + (xxwa - 1) * lbl.Width, 534)
-                xxwa = xxwa + 1
+                ' secondRowColumn counts from 1 there, giving x = 24, then 148.
+                MyCombo.Location = New Point(24 * secondRowColumn + (secondRowColumn - 1) * lbl.Width, 555)
+                lbl.Location = New Point(24 * secondRowColumn + (secondRowColumn - 1) * lbl.Width, 534)
+                secondRowColumn = secondRowColumn + 1
             End If
 
             lbl.Name = "MyLabel" & i.ToString()
