@@ -49,10 +49,10 @@ Public Class SumUpIntegrationMethods
         Using wc As WebClient = New WebClient()
         Dim sConstumUpUniqueId As String = System.Configuration.ConfigurationManager.AppSettings("SumUpClientId")
         Dim sCallBackUrl As String = System.Configuration.ConfigurationManager.AppSettings("SumUpRedirectUris")
-        Dim sweebbbCodeUrl As String = System.Configuration.ConfigurationManager.AppSettings("SumUpGetCodeUrl")
+        Dim sGetCodeUrl As String = System.Configuration.ConfigurationManager.AppSettings("SumUpGetCodeUrl")
         Dim sUrl As String = $"https://api.sumup.com/authorize?response_type=code&client_id={sConstumUpUniqueId}&redirect_uri={sCallBackUrl}&scope=payments&state=2cFCsY36y95lFHk4"
         Using stream = wc.OpenRead(sUrl)
-        Using frtStream = wc.OpenRead(sweebbbCodeUrl)
+        Using frtStream = wc.OpenRead(sGetCodeUrl)
         Using data As StreamReader = New StreamReader(frtStream)
         Code = data.ReadLine
         End Using
