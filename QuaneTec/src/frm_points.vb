@@ -471,35 +471,35 @@ Public Class frm_points
     End Sub
 
     Private Sub Load_TreePoints()
-        Dim tros As TreeNode
-        Dim tro As TreeNode
+        Dim rootNode As TreeNode
+        Dim pointNode As TreeNode
         Dim Dt As DataTable
         Dim I As Integer
 
         TreePoints.Nodes.Clear()
 
-        tros = New TreeNode(ChangeMessages("PointofSale"))
-        tros.Tag = 0
+        rootNode = New TreeNode(ChangeMessages("PointofSale"))
+        rootNode.Tag = 0
 
         Dt = PointOfSales.GetAll_Points_InformationsInformations(CompID, cmbBranchs.SelectedValue)
 
         For I = 0 To Dt.Rows.Count - 1
             If InterfaceLanguage = InterfaceArabic Then
 
-                tro = New TreeNode(Dt.Rows(I).Item(1).ToString())
+                pointNode = New TreeNode(Dt.Rows(I).Item(1).ToString())
             Else
-                tro = New TreeNode(Dt.Rows(I).Item(2).ToString())
+                pointNode = New TreeNode(Dt.Rows(I).Item(2).ToString())
 
             End If
 
             ' The tag holds the point number as text. TreePoints_AfterSelect looks records up by
             ' this value.
-            tro.Tag = Dt.Rows(I).Item(0).ToString()
-            tros.Nodes.Add(tro)
+            pointNode.Tag = Dt.Rows(I).Item(0).ToString()
+            rootNode.Nodes.Add(pointNode)
 
         Next
-        TreePoints.Nodes.Add(tros)
-        tros.ForeColor = Color.Red
+        TreePoints.Nodes.Add(rootNode)
+        rootNode.ForeColor = Color.Red
     End Sub
 
     Public Function GetComputers() As String
