@@ -182,8 +182,8 @@ Public Class frm_GiftvoucherFromInvoice
             File.Copy(SourcePath, path & staf_name, True)
             Return staf_name
         Else
-            Dim test0 As String = path & "\" & staf_name
-            If File.Exists(test0) Then
+            Dim targetPath As String = path & "\" & staf_name
+            If File.Exists(targetPath) Then
                 Dim MyMsg1 As MsgBoxResult
 
                 If modGame.InterfaceLanguage = modGame.InterfaceArabic Then
