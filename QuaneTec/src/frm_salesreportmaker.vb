@@ -237,11 +237,11 @@ Partial Public Class frm_salesreportmaker
             PrintCrystalReport.r_BranchID = LocalBranchNo
             PrintCrystalReport.r_CompID = compID
             If gvAllMasterInvoice.SelectedRows.Count > 0 Then
-                Dim tempculster = gvAllMasterInvoice.SelectedRows(0).Cells("Col_SellCust").Value.ToString()
+                Dim customerName = gvAllMasterInvoice.SelectedRows(0).Cells("Col_SellCust").Value.ToString()
                 ' Rows(0) requires the customer name to match at least one record. Without a
                 ' selected row, CustCard keeps whatever value it held before.
-                If Not IsDBNull(Customer.GetCustomerTreeInformations_ByName(tempculster, compID, LocalBranchNo).Tables(0).Rows(0)("PointsCard")) Then
-                    PrintCrystalReport.CustCard = Customer.GetCustomerTreeInformations_ByName(tempculster, compID, LocalBranchNo).Tables(0).Rows(0)("PointsCard")
+                If Not IsDBNull(Customer.GetCustomerTreeInformations_ByName(customerName, compID, LocalBranchNo).Tables(0).Rows(0)("PointsCard")) Then
+                    PrintCrystalReport.CustCard = Customer.GetCustomerTreeInformations_ByName(customerName, compID, LocalBranchNo).Tables(0).Rows(0)("PointsCard")
                 Else
                     PrintCrystalReport.CustCard = ""
                 End If
