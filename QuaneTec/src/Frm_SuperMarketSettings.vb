@@ -95,7 +95,7 @@ Public Class Frm_SuperMarketSettings
 
         Dim iteString As String
         Dim namesplitor As Array
-        Dim tempoint As Integer = -1
+        Dim printerIndex As Integer = -1
         cmdPrinterNameKP.Items.Clear()
         cmdPrinterName.Items.Clear()
         cmbA4PrinterName.Items.Clear()
@@ -107,12 +107,12 @@ Public Class Frm_SuperMarketSettings
         ' is the same printer in each.
         For Each iteString In Drawing.Printing.PrinterSettings.InstalledPrinters
             namesplitor = Split(iteString, "\")
-            Dim iteshower = namesplitor.Length - 1
+            Dim lastPartIndex = namesplitor.Length - 1
             Dim newprintername As String = iteString
 
 
-            tempoint = tempoint + 1
-            If iteshower = 0 Then
+            printerIndex = printerIndex + 1
+            If lastPartIndex = 0 Then
 
                 cmdPrinterNameKP.Items.Add(iteString)
                 cmdPrinterName.Items.Add(iteString)
