@@ -94,8 +94,8 @@ Public Class frm_InvoiceCustomerGroup
             ' A result of 1 means the group still has customers, so the delete is refused.
             Dim Bit As Integer = CustomerGroup.CheckChild(Me.TreeCustomerGroup.SelectedNode.Tag, CompID, Me.cmbCustGstatus.SelectedValue)
             If Bit = 1 Then
-                Dim test As frm_Msg = New frm_Msg(SharedFunction.ChangeMessages("CantCancelThisGroupBecauseTheyContainCustomer"), False, 0)
-                test.ShowDialog()
+                Dim msgForm As frm_Msg = New frm_Msg(SharedFunction.ChangeMessages("CantCancelThisGroupBecauseTheyContainCustomer"), False, 0)
+                msgForm.ShowDialog()
 
                 Exit Sub
             End If
@@ -132,27 +132,27 @@ Public Class frm_InvoiceCustomerGroup
         If Validation() Then Exit Sub
 
         Dim CustGroup As New CustomerGroup(Me.txtCustGNo.Text, Me.txtCustGName.Text, Me.cmbCustGstatus.SelectedValue, Val(Me.txtGroupDiscount.Text), Me.txtCustGNameEng.Text, Me.CB_IsSyriaCust.Checked, LocalBranchNo, CompID)
-        Dim T As Integer = CustGroup.SaveCustomerGroup()
+        Dim saveResult As Integer = CustGroup.SaveCustomerGroup()
         ' SaveCustomerGroup returns 0 for success, -1 when the name is already used, and 1 for
         ' failure. On -1 or 1 the sub exits while the form is still in edit mode, so the user can
         ' correct the input and save again.
-        If T = 0 Then
+        If saveResult = 0 Then
             If InterfaceLanguage = InterfaceArabic Then
-                Dim frmtest As frm_Msg = New frm_Msg("تمت عملية الحفظ", False, 0)
-                frmtest.ShowDialog()
+                Dim msgForm As frm_Msg = New frm_Msg("تمت عملية الحفظ", False, 0)
+                msgForm.ShowDialog()
             Else
-                Dim frmtest As frm_Msg = New frm_Msg("Succeed.......Opration Saved", False, 0)
-                frmtest.ShowDialog()
+                Dim msgForm As frm_Msg = New frm_Msg("Succeed.......Opration Saved", False, 0)
+                msgForm.ShowDialog()
             End If
-        ElseIf T = -1 Then
-            Dim test As frm_Msg = New frm_Msg(SharedFunction.ChangeMessages("WorningThisnameAlreadyUsed"), False, 0)
-            test.ShowDialog()
+        ElseIf saveResult = -1 Then
+            Dim msgForm As frm_Msg = New frm_Msg(SharedFunction.ChangeMessages("WorningThisnameAlreadyUsed"), False, 0)
+            msgForm.ShowDialog()
 
 
             Exit Sub
-        ElseIf T = 1 Then
-            Dim test As frm_Msg = New frm_Msg(SharedFunction.ChangeMessages("SaveFail"), False, 0)
-            test.ShowDialog()
+        ElseIf saveResult = 1 Then
+            Dim msgForm As frm_Msg = New frm_Msg(SharedFunction.ChangeMessages("SaveFail"), False, 0)
+            msgForm.ShowDialog()
 
 
             Exit Sub
@@ -182,8 +182,8 @@ Public Class frm_InvoiceCustomerGroup
         End If
         If Msg = MsgBoxResult.Yes Then
             CustomerGroup.ModifyCustomerGroup(Val(txtCustGNo.Text), txtCustGName.Text, Me.cmbCustGstatus.SelectedValue, Val(Me.txtGroupDiscount.Text), Me.txtCustGNameEng.Text, CB_IsSyriaCust.Checked, LocalBranchNo, CompID)
-            Dim T As New frm_Msg(SharedFunction.ChangeMessages("UpdateSuccessfully"), False, 0)
-            T.ShowDialog()
+            Dim msgForm As New frm_Msg(SharedFunction.ChangeMessages("UpdateSuccessfully"), False, 0)
+            msgForm.ShowDialog()
 
 
             Call ClearComponetns()
@@ -205,8 +205,8 @@ Public Class frm_InvoiceCustomerGroup
             ' This deletes the group whose number is in txtCustGNo, which AfterSelect filled from
             ' the selected node.
             CustomerGroup.RemoveCustomerGroup(Val(txtCustGNo.Text), Me.cmbCustGstatus.SelectedValue, CompID)
-            Dim T As New frm_Msg(SharedFunction.ChangeMessages("DeleteSuccessfully"), False, 0)
-            T.ShowDialog()
+            Dim msgForm As New frm_Msg(SharedFunction.ChangeMessages("DeleteSuccessfully"), False, 0)
+            msgForm.ShowDialog()
 
 
             Call ClearComponetns()
@@ -269,8 +269,8 @@ Public Class frm_InvoiceCustomerGroup
             Return True
 
         ElseIf IsNumeric(Me.txtCustGNo.Text) = False Then
-            Dim test As frm_Msg = New frm_Msg(SharedFunction.ChangeMessages("PleaseEnterNumbersOnly"), False, 0)
-            test.ShowDialog()
+            Dim msgForm As frm_Msg = New frm_Msg(SharedFunction.ChangeMessages("PleaseEnterNumbersOnly"), False, 0)
+            msgForm.ShowDialog()
             Me.txtCustGNo.Focus()
             Me.txtCustGNo.SelectAll()
 
@@ -280,8 +280,8 @@ Public Class frm_InvoiceCustomerGroup
             Return True
 
         ElseIf Me.cmbCustGstatus.SelectedIndex = -1 Then
-            Dim test As frm_Msg = New frm_Msg(SharedFunction.ChangeMessages("PleaseSelectaGroupStatus"), False, 0)
-            test.ShowDialog()
+            Dim msgForm As frm_Msg = New frm_Msg(SharedFunction.ChangeMessages("PleaseSelectaGroupStatus"), False, 0)
+            msgForm.ShowDialog()
             Me.cmbCustGstatus.Focus()
 
             Return True
@@ -290,15 +290,15 @@ Public Class frm_InvoiceCustomerGroup
             Return True
 
         ElseIf Not IsNumeric(txtGroupDiscount.Text) Then
-            Dim test As frm_Msg = New frm_Msg(SharedFunction.ChangeMessages("PleaseEnterNumbersOnly"), False, 0)
-            test.ShowDialog()
+            Dim msgForm As frm_Msg = New frm_Msg(SharedFunction.ChangeMessages("PleaseEnterNumbersOnly"), False, 0)
+            msgForm.ShowDialog()
             txtGroupDiscount.Focus()
             txtGroupDiscount.SelectAll()
             Return True
 
         ElseIf CDbl(txtGroupDiscount.Text) > 100 Then
-            Dim test As frm_Msg = New frm_Msg(SharedFunction.ChangeMessages("DiscountmayNOTbemorethan100"), False, 0)
-            test.ShowDialog()
+            Dim msgForm As frm_Msg = New frm_Msg(SharedFunction.ChangeMessages("DiscountmayNOTbemorethan100"), False, 0)
+            msgForm.ShowDialog()
             txtGroupDiscount.Focus()
             txtGroupDiscount.SelectAll()
             Return True
