@@ -1463,7 +1463,7 @@ Public Class frm_Login
     End Sub
     Private Sub DeleteOldBackUp(BackUpPath As String, DbBackupCurrent As String, SettingsdbName As String)
         Dim strDbBackupCurrent As String = DbBackupCurrent
-        Dim stteriatee As String = ""
+        Dim fileSuffix As String = ""
         Dim str As String
         Dim strdb As String() = BackUpPath.Split("\")
         BackUpPath = "\"
@@ -1480,7 +1480,7 @@ Public Class frm_Login
                     str = files.Replace(BackUpPath, "")
                     str = str.Replace(SettingsdbName, "")
 
-                    stteriatee = str
+                    fileSuffix = str
                     str = str.Substring(0, 10)
 
                     DTDate = Convert.ToDateTime(str)
@@ -1488,7 +1488,7 @@ Public Class frm_Login
 
                     Dim DaysDiff As Long = DateDiff("d", str, DbBackupCurrent)
                     If DaysDiff > 20 Or DaysDiff = 0 Then
-                        If (Not strDbBackupCurrent = stteriatee) Then
+                        If (Not strDbBackupCurrent = fileSuffix) Then
                             File.Delete(files)
                         End If
                     End If
@@ -1542,8 +1542,8 @@ Public Class frm_Login
                 If Not SharedFunction.ConnectionString.Contains("AttachDbFilename=") Then
                     Dim des As Integer = bckPath.Length - 4
                     destFile = bckPath.Substring(0, des)
-                    Dim stre = (Date.Now.ToString("dd-MM-yyyy") & "-" & Date.Now.Hour & "-" & Date.Now.Minute & "-" & Date.Now.Second & ".Bak")
-                    destFile += stre
+                    Dim backupSuffix = (Date.Now.ToString("dd-MM-yyyy") & "-" & Date.Now.Hour & "-" & Date.Now.Minute & "-" & Date.Now.Second & ".Bak")
+                    destFile += backupSuffix
                     Dim strMDf = ""
                     Dim Path2 As String = ((System.IO.Path.GetDirectoryName(bckPath.Replace(My.Settings.dbName + ".Bak", "mass.txt"))) + "\" + "Storage")
                     If Not My.Computer.FileSystem.DirectoryExists(Path2) Then
@@ -1554,7 +1554,7 @@ Public Class frm_Login
                             IO.File.Delete(strFile)
                         Next
                     End If
-                    destMdfFile = Path2 & "\" + My.Settings.dbName + stre
+                    destMdfFile = Path2 & "\" + My.Settings.dbName + backupSuffix
 
                     lbl_BackupData.Invoke(Sub()
                                               lbl_BackupData.Visible = True
@@ -1577,19 +1577,19 @@ Public Class frm_Login
                                               lbl_BackupData.Text = "25 %"
                                               lbl_BackupData.Refresh()
                                           End Sub)
-                    DeleteOldBackUp(bckPath, stre, My.Settings.dbName)
+                    DeleteOldBackUp(bckPath, backupSuffix, My.Settings.dbName)
 
                     '************Acc Backup *************'
                     If Not bckAccPath = "" Then
                         Dim des2 As Integer = bckAccPath.Length - 4
                         destFileAcc = bckAccPath.Substring(0, des2)
-                        Dim streAcc = (Date.Now.ToString("dd-MM-yyyy") & "-" & Date.Now.Hour & "-" & Date.Now.Minute & "-" & Date.Now.Second & ".Bak")
-                        destFileAcc += streAcc
-                        destMdfFile = Path2 & "\" + My.Settings.dbaccname + stre
+                        Dim accBackupSuffix = (Date.Now.ToString("dd-MM-yyyy") & "-" & Date.Now.Hour & "-" & Date.Now.Minute & "-" & Date.Now.Second & ".Bak")
+                        destFileAcc += accBackupSuffix
+                        destMdfFile = Path2 & "\" + My.Settings.dbaccname + backupSuffix
 
                         DoBackupDataBase.ExcuteBackupDataBaseAcc("backup database [" + My.Settings.dbaccname + "] to disk=N'" + destMdfFile + "'")
 
-                        DeleteOldBackUp(bckAccPath, streAcc, My.Settings.dbaccname)
+                        DeleteOldBackUp(bckAccPath, accBackupSuffix, My.Settings.dbaccname)
                     End If
                     '*************************************'
                     '*************Back UP MDF**************'
