@@ -110,7 +110,7 @@ Public Class Frm_ImportExcel
             MyCombo.DataSource = dtTableInformation
             MyCombo.DisplayMember = "ColumnsName"
             MyCombo.ValueMember = "ID"
-            lbl.Text = ds.Tables(0).Columns(i).ColumnName.ToString()
+            lbl.Text = ds.Tables(0).Columns(i).ColumnName
             Me.Controls.Add(lbl)
             Me.Controls.Add(MyCombo)
 
