@@ -93,7 +93,7 @@ Public Class frm_CustomerTree_Settinges
         ' After a "." is typed, Dob narrows to the Number range, so a second decimal point is
         ' rejected.
         If FromRange = 45 Then
-            If txt.Text.ToString.Contains(".") Then
+            If txt.Text.Contains(".") Then
                 FromRange = 47
             End If
         End If
