@@ -92,7 +92,7 @@ Public Class frm_SearchReservationByID
 
         If Start = 45 Then
 
-            If txt.Text.ToString.Contains(".") Then
+            If txt.Text.Contains(".") Then
                 Start = 47
             End If
 
