@@ -365,7 +365,7 @@ Module gModule
         ' Once the text already holds a '.', Dob narrows to digits only. So "12" accepts '.', but
         ' "12.5" rejects a second '.'.
         If min = 45 Then
-            If txt.Text.ToString.Contains(".") Then
+            If txt.Text.Contains(".") Then
                 min = 47
             End If
 
