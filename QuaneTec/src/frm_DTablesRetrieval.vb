@@ -146,7 +146,7 @@ Public Class frm_DTablesRetrieval
                         End Try
                         ' This name is parsed back in the Click handler, so the "H" prefix and the
                         ' SortedNo format must stay in step with it.
-                        DynamicbtnTableHold.Name = "H" & dtHoldTables.Rows(i)("SortedNo").ToString().ToString()
+                        DynamicbtnTableHold.Name = "H" & dtHoldTables.Rows(i)("SortedNo").ToString()
                         Try
                             DynamicbtnTableHold.BackgroundImageLayout = ImageLayout.Stretch
                             DynamicbtnTableHold.FlatStyle = FlatStyle.Standard
