@@ -240,7 +240,7 @@ Public Class frm_HoldTablesRetrieval
                     ' Only rows in use are added, so disabled "Not Used" rows never count toward
                     ' the total shown.
                     TotalHold = Val(DtTable.Rows(i)("SumTotal")) + TotalHold
-                    DynamicbtnTableHold.Name = "H" & DtTable.Rows(i)("SortedNo").ToString.ToString
+                    DynamicbtnTableHold.Name = "H" & DtTable.Rows(i)("SortedNo").ToString
 
                     waterID = 0
                     Try
