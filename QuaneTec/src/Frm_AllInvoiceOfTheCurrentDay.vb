@@ -143,7 +143,7 @@ Public Class Frm_AllInvoiceOfTheCurrentDay
     End Sub
     Sub FillPaymentType()
         Dim ds As DataSet = PaymentType.GetAll_PaymentType()
-        If InterfaceLanguage = 1 Then : CType(gvAllMasterInvoice.Columns("Col_typPay"), DataGridViewComboBoxColumn).DisplayMember = "EDesc"
+        If InterfaceLanguage = InterfaceEnglish Then : CType(gvAllMasterInvoice.Columns("Col_typPay"), DataGridViewComboBoxColumn).DisplayMember = "EDesc"
         Else : CType(gvAllMasterInvoice.Columns("Col_typPay"), DataGridViewComboBoxColumn).DisplayMember = "ADesc" : End If
 
         ' ValueMember must hold the same values as the bound Pymnt_Type_ID column, or the combo
