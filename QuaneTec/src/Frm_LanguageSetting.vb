@@ -39,7 +39,7 @@ Public Class Frm_LanguageSetting
             Else
                 System.Threading.Thread.CurrentThread.CurrentUICulture = New System.Globalization.CultureInfo(1)
                 ' Without the file, language 2 is the default.
-                InterfaceLanguage = 2
+                InterfaceLanguage = InterfaceArabic
             End If
             Me.Hide()
             ' Set before Restart or Hide so the Closing prompt is skipped when the app itself

@@ -96,7 +96,7 @@ Public Class frm_Login
             sr.Close()
         Else
             System.Threading.Thread.CurrentThread.CurrentUICulture = New System.Globalization.CultureInfo(1)
-            InterfaceLanguage = 2
+            InterfaceLanguage = InterfaceArabic
         End If
         InitializeComponent()
     End Sub
