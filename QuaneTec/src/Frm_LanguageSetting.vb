@@ -61,19 +61,19 @@ Public Class Frm_LanguageSetting
     End Sub
 
     Private Sub Frm_Language_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim f2 As System.IO.StreamReader
+        Dim setupReader As System.IO.StreamReader
         ' Load needs both Setup mass.txt and LoginLanguage.txt in the working directory.
-        f2 = New System.IO.StreamReader(System.IO.Directory.GetCurrentDirectory() + "\Setup mass.txt")
-        SetupValue = f2.ReadLine()
-        f2.Close()
+        setupReader = New System.IO.StreamReader(System.IO.Directory.GetCurrentDirectory() + "\Setup mass.txt")
+        SetupValue = setupReader.ReadLine()
+        setupReader.Close()
         SharedFunction.ChangeLanguage(Me)
-        Dim w As String = ""
+        Dim languageLine As String = ""
         Dim reader2 As New System.IO.StreamReader(System.IO.Directory.GetCurrentDirectory() + "\LoginLanguage.txt")
-        w = reader2.ReadLine()
+        languageLine = reader2.ReadLine()
         reader2.Close()
         ' The stored value is one-based, so "2" selects index 1. An empty line gives Val 0 and so
         ' index -1, meaning no selection.
-        cmb_lang.SelectedIndex = Val(w) - 1
+        cmb_lang.SelectedIndex = Val(languageLine) - 1
         Me.Text = ChangeMessages("SettingCaption")
         btn_SetUp.Visible = False
         btn_cancelSetting.Visible = False
@@ -86,9 +86,9 @@ Public Class Frm_LanguageSetting
         resultCust = User.ChangeCust_Status(availableValue, suspensValue, CompID, LocalBranchNo)
     End Sub
     Private Sub cancelSetting_Click(sender As Object, e As EventArgs) Handles btn_cancelSetting.Click
-        Dim m As MsgBoxResult
-        m = MessageBox.Show(ChangeMessages("AreYouSureYouWantToExitSetUp"), ChangeMessages("MassPosSetup"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
-        If m = vbYes Then
+        Dim answer As MsgBoxResult
+        answer = MessageBox.Show(ChangeMessages("AreYouSureYouWantToExitSetUp"), ChangeMessages("MassPosSetup"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
+        If answer = vbYes Then
             Me.Dispose()
             CancelClosing = True
         End If
@@ -100,9 +100,9 @@ Public Class Frm_LanguageSetting
         ' CancelClosing is true when this form started the close itself, so no confirmation is
         ' needed.
         If CancelClosing = False Then
-            Dim m As MsgBoxResult
-            m = MessageBox.Show(ChangeMessages("AreYouSureYouWantToExitSetUp"), ChangeMessages("MassPosSetup"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
-            If m = vbYes Then
+            Dim answer As MsgBoxResult
+            answer = MessageBox.Show(ChangeMessages("AreYouSureYouWantToExitSetUp"), ChangeMessages("MassPosSetup"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
+            If answer = vbYes Then
                 Me.Dispose()
                 CancelClosing = True
             Else
