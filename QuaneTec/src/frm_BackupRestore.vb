@@ -60,10 +60,10 @@ Public Class frm_BackupRestore
                 ' extension such as ".bak". The time stamp is appended as
                 ' day-month-year-hour-minute-second, with unpadded hour, minute and second.
                 Dim index As Integer = bckPath.Length - 4
-                Dim str9 As String = bckPath.Substring(0, index)
-                str9 = str9 & Date.Now.ToString("dd-MM-yyyy") & "-" & Date.Now.Hour & "-" & Date.Now.Minute & "-" & Date.Now.Second & ".Bak"
+                Dim backupFile As String = bckPath.Substring(0, index)
+                backupFile = backupFile & Date.Now.ToString("dd-MM-yyyy") & "-" & Date.Now.Hour & "-" & Date.Now.Minute & "-" & Date.Now.Second & ".Bak"
 
-                RetVal = POSBuissnes.DoBackupDataBase.ExcuteBackupDataBase("backup database [" + dbNameInBrackets + "] to disk=N'" & str9.Replace("'", "''") & "'")
+                RetVal = POSBuissnes.DoBackupDataBase.ExcuteBackupDataBase("backup database [" + dbNameInBrackets + "] to disk=N'" & backupFile.Replace("'", "''") & "'")
             End If
 
         ElseIf str = "restore" Then
