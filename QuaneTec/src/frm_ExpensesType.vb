@@ -182,11 +182,11 @@ Public Class frm_ExpensesType
     End Sub
 
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_StripDelete.Click
-        Dim rr As Integer
+        Dim childCheck As Integer
         ' Only a result of exactly 1 blocks the delete.
-        rr = ExpenseType.CheckChild(Val(txtExpID.Text)) 'return 1 if exist Child in this parant 
+        childCheck = ExpenseType.CheckChild(Val(txtExpID.Text)) 'return 1 if exist Child in this parant 
         Dim response As MsgBoxResult
-        If rr = 1 Then
+        If childCheck = 1 Then
             Dim msg As frm_Msg = New frm_Msg(SharedFunction.ChangeMessages("CannotdeleteBecausethereischildofthisparant"), False, 0)
             msg.ShowDialog()
             Exit Sub
