@@ -46,8 +46,8 @@ Public Class frm_PurchasesSupplier
     End Sub
     Private Sub Load_TreeSupplier()
         Me.TreeSupplier.Nodes.Clear()
-        Dim tmp As New TreeNode(SharedFunction.ChangeMessages("Suppliers"))
-        tmp.Tag = 0
+        Dim rootNode As New TreeNode(SharedFunction.ChangeMessages("Suppliers"))
+        rootNode.Tag = 0
         Dim SupplierDS As DataSet
         ' CInt(True) is -1 in VB, so the filter passed is "-1" when the external box is checked
         ' and "0" otherwise. The Checked value must be set before this call, which is why Load
@@ -55,12 +55,12 @@ Public Class frm_PurchasesSupplier
         SupplierDS = Supplier.GetAll_SupplierInformations(CStr(CInt(CB_ُExternalSup.Checked)))
         Dim i As Integer
         For i = 0 To SupplierDS.Tables(0).Rows.Count - 1
-            Dim x As New TreeNode(SupplierDS.Tables(0).Rows(i)(1).ToString)
-            x.Tag = SupplierDS.Tables(0).Rows(i)(0).ToString
-            tmp.Nodes.Add(x)
+            Dim supplierNode As New TreeNode(SupplierDS.Tables(0).Rows(i)(1).ToString)
+            supplierNode.Tag = SupplierDS.Tables(0).Rows(i)(0).ToString
+            rootNode.Nodes.Add(supplierNode)
         Next i
-        Me.TreeSupplier.Nodes.Add(tmp)
-        tmp.ForeColor = Color.Red
+        Me.TreeSupplier.Nodes.Add(rootNode)
+        rootNode.ForeColor = Color.Red
     End Sub
 
     Private Sub TreeSupplier_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeSupplier.AfterSelect
