@@ -202,10 +202,10 @@ Public Class frm_Rental
             ' apart.
             _Months = 12 / Val(Label6.Text)
             For i As Double = DG_Payment.Rows.Count + 1 To Val(Label6.Text) + DG_Payment.Rows.Count
-                Dim mv2 As Decimal = CType(Val(Label11.Text), Decimal)
+                Dim installmentAmount As Decimal = CType(Val(Label11.Text), Decimal)
                 ' The amount is rounded to three decimals and stored as that text. The "#.000"
                 ' format gives no leading zero, so 0.5 becomes ".500".
-                Label11.Text = mv2.ToString("#.000")
+                Label11.Text = installmentAmount.ToString("#.000")
                 POSBuissnes.Customer.InsertCustomerPayment(CInt(i), CInt(Val(txt_No.Text)), Label11.Text, _startdate, CDbl(txt_TotalP.Text), ComboBox1.SelectedIndex)
                 ' With more than 12 installments the step is under a month, so 360 / count days is
                 ' used instead. For example, 24 installments are spaced 15 days apart.
@@ -291,8 +291,8 @@ Public Class frm_Rental
             _Months = 12
             _Months = 12 / Val(Label6.Text)
             For i As Double = DG_Payment.Rows.Count + 1 To Val(Label6.Text) + DG_Payment.Rows.Count
-                Dim mv2 As Decimal = CType(Val(Label11.Text), Decimal)
-                Label11.Text = mv2.ToString("#.000")
+                Dim installmentAmount As Decimal = CType(Val(Label11.Text), Decimal)
+                Label11.Text = installmentAmount.ToString("#.000")
                 POSBuissnes.Customer.InsertCustomerPayment(CInt(i), CInt(Val(txt_No.Text)), Label11.Text, _startdate, CDbl(txt_TotalP.Text), ComboBox1.SelectedIndex)
                 If _Months < 1 Then
                     _Totalmonth = 360 / Val(Label6.Text)
