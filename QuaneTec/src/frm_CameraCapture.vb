@@ -96,17 +96,17 @@ Public Class frm_CameraCapture
             For Each img As IO.FileInfo In Images
                 ' Each frame goes into a 110x110 list for the small GIF and a 480x640 list for the
                 ' large one.
-                Dim imgtest As Bitmap
+                Dim smallFrame As Bitmap
                 Using src As Image = Image.FromFile(Directory.GetCurrentDirectory + "/GifImgs/" + img.Name)
-                    imgtest = New Bitmap(src, 110, 110)
+                    smallFrame = New Bitmap(src, 110, 110)
                 End Using
-                ListOfImgs.Add(imgtest)
+                ListOfImgs.Add(smallFrame)
 
-                Dim imgtest2 As Bitmap
+                Dim largeFrame As Bitmap
                 Using src2 As Image = Image.FromFile(Directory.GetCurrentDirectory + "/GifImgs/" + img.Name)
-                    imgtest2 = New Bitmap(src2, 480, 640)
+                    largeFrame = New Bitmap(src2, 480, 640)
                 End Using
-                ListOfImgs2.Add(imgtest2)
+                ListOfImgs2.Add(largeFrame)
 
 
             Next
@@ -355,18 +355,18 @@ Public Class frm_CameraCapture
         Catch ex As Exception
         End Try
         If CaptureType = 2 Then
-            Dim imgtest As Bitmap
+            Dim scaledImage As Bitmap
             Using img As Image = Image.FromFile(Directory.GetCurrentDirectory + "/GifImgs/TakeImage.bmp")
-                imgtest = New Bitmap(img, 110, 110)
+                scaledImage = New Bitmap(img, 110, 110)
             End Using
-            PictureBoxShowItem.Image = imgtest
+            PictureBoxShowItem.Image = scaledImage
         ElseIf CaptureType = 4 Then
             ' Type 4 keeps a 581x451 copy; type 2 keeps a 110x110 copy.
-            Dim imgtest As Bitmap
+            Dim scaledImage As Bitmap
             Using img As Image = Image.FromFile(Directory.GetCurrentDirectory + "/GifImgs/TakeImage.bmp")
-                imgtest = New Bitmap(img, 581, 451)
+                scaledImage = New Bitmap(img, 581, 451)
             End Using
-            PictureBoxShowItem.Image = imgtest
+            PictureBoxShowItem.Image = scaledImage
         End If
     End Sub
 
