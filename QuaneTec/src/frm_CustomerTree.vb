@@ -94,13 +94,13 @@ Public Class frm_CustomerTree
                     Full_Arr(MyNo, i) = Mylevel
                 End If
             Next
-            Dim testText As String
+            Dim rowText As String
             For fo = 0 To SelectCustomer.Rows.Count - 1
                 For Fo2 = 0 To CustomerTree.Rows.Count - 1
-                    testText = testText & Full_Arr(fo, Fo2) & "-"
+                    rowText = rowText & Full_Arr(fo, Fo2) & "-"
                 Next
-                ListBox1.Items.Add(testText)
-                testText = ""
+                ListBox1.Items.Add(rowText)
+                rowText = ""
             Next
             Btn_Main.BackColor = Color.Gold
             CreateTreeNodePanel(Full_Arr, Y_Level, X_Level)
