@@ -1072,7 +1072,7 @@ Public Class frm_Flavors
         Dim Result As String = ""
         Dim bFlavorPrice As Double = CDbl(dMaxDiscountForSelectedItem.ToString("N3"))
         Dim totalPrice As Double = 0
-        Dim t As String = ""
+        Dim extrasText As String = ""
 
         ' CInt throws when either box is empty or not numeric. Both boxes are filled by
         ' DynamicCheckBox_Click.
@@ -1085,16 +1085,16 @@ Public Class frm_Flavors
             Exit Sub
         End If
 
-        Dim IsTaht As Boolean = False
-        For Each ctrlToDo In flpFlavors.Controls
-            Dim ctrl As Control = DirectCast(ctrlToDo, Control)
+        Dim readyToSave As Boolean = False
+        For Each layerControl In flpFlavors.Controls
+            Dim ctrl As Control = DirectCast(layerControl, Control)
             If TypeOf ctrl Is FlowLayoutPanel Then
                 Dim layerPanel As FlowLayoutPanel = CType(ctrl, FlowLayoutPanel)
                 For Each groupControl In layerPanel.Controls
                     If TypeOf groupControl Is GroupBox Then
-                        Dim ToDo = DirectCast(groupControl, GroupBox)
-                        For Each ctrlFromToDo In ToDo.Controls
-                            Dim subCTRL As Control = DirectCast(ctrlFromToDo, Control)
+                        Dim flavorGroup = DirectCast(groupControl, GroupBox)
+                        For Each groupChild In flavorGroup.Controls
+                            Dim subCTRL As Control = DirectCast(groupChild, Control)
                             If TypeOf subCTRL Is CheckBox Then
                                 Dim cbx As CheckBox = DirectCast(subCTRL, CheckBox)
 
@@ -1109,7 +1109,7 @@ Public Class frm_Flavors
                                         If TypeOf lblctrl Is Label Then
                                             If lblctrl.Name = cbx.Name.Replace("cbx", "lbl") Then
 
-                                                t = t & "+" & lblctrl.Text.Replace("+", "")
+                                                extrasText = extrasText & "+" & lblctrl.Text.Replace("+", "")
                                                 totalPrice = totalPrice + CDbl(lblctrl.Text.Replace("+", "").Trim)
                                             End If
                                         End If
@@ -1140,7 +1140,7 @@ Public Class frm_Flavors
                                     Next
 
 
-                                    For Each ctrlLabel In ToDo.Controls
+                                    For Each ctrlLabel In flavorGroup.Controls
 
                                         Dim lblctrl As Control = DirectCast(ctrlLabel, Control)
 
@@ -1159,7 +1159,7 @@ Public Class frm_Flavors
                                     dontclose = True
                                 End If
                                 If dontclose = False Then
-                                    IsTaht = True
+                                    readyToSave = True
                                 End If
                             End If
 
@@ -1205,9 +1205,9 @@ Public Class frm_Flavors
         ' This builds "base+extra+extra =total". For example, a base of 5, extras "+1.5+2" and a
         ' typed 1 give "5+1.5+2 =9.5". DoneSave reads the number after "=". Val treats an empty
         ' box as 0.
-        lblFlavValue.Text = bFlavorPrice & t & " =" & bFlavorPrice + totalPrice + Val(txtPriceFlaver.Text)
+        lblFlavValue.Text = bFlavorPrice & extrasText & " =" & bFlavorPrice + totalPrice + Val(txtPriceFlaver.Text)
 
-        If IsTaht = True Then
+        If readyToSave = True Then
             If LayerIndex - 1 = 1 Then
                 DoneSave()
             End If
