@@ -665,15 +665,15 @@ Public Class frm_SubCategory
         Dim NewPath As String = mypath.FullName & "\Images"
 
         FileName = Data(Length - 1)
-        Dim SF As New System.IO.DirectoryInfo(SpliltedPath)
+        Dim imagesFolder As New System.IO.DirectoryInfo(SpliltedPath)
         ' Creates the Images folder on first use, then copies the file into it.
-        If Not SF.Exists Then
-            SF.Create()
+        If Not imagesFolder.Exists Then
+            imagesFolder.Create()
             System.IO.File.Copy(SourcePath, SpliltedPath & "\" & FileName, True)
             Return FileName
         Else
-            Dim SFF As String = SpliltedPath & "\" & FileName
-            If Not System.IO.Directory.Exists(SFF) Then
+            Dim targetPath As String = SpliltedPath & "\" & FileName
+            If Not System.IO.Directory.Exists(targetPath) Then
                 Dim Result As MsgBoxResult = MsgBoxResult.Yes
                 If Result = MsgBoxResult.Yes Then
                     txtSubCatADesc.Focus()
@@ -686,20 +686,20 @@ Public Class frm_SubCategory
                 System.IO.File.Copy(SourcePath, SpliltedPath & "\" & FileName, True)
                 Return FileName
             Catch ex As Exception
-                Dim strd As String = Data(Length - 1)
+                Dim bareFileName As String = Data(Length - 1)
                 Try
-                    System.IO.File.Copy(SourcePath, strd, True)
+                    System.IO.File.Copy(SourcePath, bareFileName, True)
                 Catch ex2 As Exception
 
-                    Dim aString() As String = Split(strd, "\")
+                    Dim aString() As String = Split(bareFileName, "\")
                     Dim Len As Integer = aString.Length
                     Dim aString2() As String = Split(aString(Len - 1), ".")
-                    Dim SFFG As String = Trim(txtSubCatADesc.Text) & "." & aString2(1)
+                    Dim renamedFileName As String = Trim(txtSubCatADesc.Text) & "." & aString2(1)
                     My.Computer.FileSystem.RenameFile(SourcePath, SourcePath)
-                    System.IO.File.Copy(SourcePath, strd, True)
+                    System.IO.File.Copy(SourcePath, bareFileName, True)
 
                 End Try
-                Return strd
+                Return bareFileName
             End Try
         End If
 
