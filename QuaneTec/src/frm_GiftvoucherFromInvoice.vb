@@ -171,18 +171,18 @@ Public Class frm_GiftvoucherFromInvoice
         part = Split(SourcePath, "\")
         Dim leng As Integer = part.Length
         Dim path As String = ""
-        Dim staf_name As String = ""
+        Dim imageFileName As String = ""
         path = mypath.FullName & "\Images\Users\"
         Dim pathdefault As String = mypath.FullName & "\Images\Users\"
-        staf_name = part(leng - 1)
+        imageFileName = part(leng - 1)
 
         Dim Filespath As New DirectoryInfo(path)
         If Not Filespath.Exists Then
             Filespath.Create()
-            File.Copy(SourcePath, path & staf_name, True)
-            Return staf_name
+            File.Copy(SourcePath, path & imageFileName, True)
+            Return imageFileName
         Else
-            Dim targetPath As String = path & "\" & staf_name
+            Dim targetPath As String = path & "\" & imageFileName
             If File.Exists(targetPath) Then
                 Dim MyMsg1 As MsgBoxResult
 
@@ -223,30 +223,30 @@ Public Class frm_GiftvoucherFromInvoice
             End If
             Try
                 ' Overwrites the existing file, which the prompt above has already confirmed.
-                File.Copy(SourcePath, path & "\" & staf_name, True)
-                Return staf_name
-            Catch eee As Exception
+                File.Copy(SourcePath, path & "\" & imageFileName, True)
+                Return imageFileName
+            Catch ex1 As Exception
 
-                Dim tmp As String = part(leng - 1)
+                Dim savedName As String = part(leng - 1)
                 Try
-                    File.Copy(SourcePath, path & tmp, True)
-                Catch eeeee As Exception
+                    File.Copy(SourcePath, path & savedName, True)
+                Catch ex2 As Exception
                     ' If this copy fails too, or the name has no extension, no picture is kept.
                     Try
                         Dim part1() As String
-                        part1 = Split(tmp, "\")
+                        part1 = Split(savedName, "\")
                         Dim leng1 As Integer = part1.Length
                         Dim part2() As String
                         part2 = Split(part1(leng1 - 1), ".")
                         Dim newname As String = Trim(imgPath.Text) & "." & part2(1)
                         File.Copy(SourcePath, path & newname, True)
-                        tmp = newname
+                        savedName = newname
                     Catch ex3 As Exception
-                        tmp = ""
+                        savedName = ""
                     End Try
                 End Try
 
-                Return tmp
+                Return savedName
 
             End Try
         End If
