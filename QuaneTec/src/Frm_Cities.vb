@@ -274,12 +274,12 @@ Public Class Frm_Cities
     End Sub
     Private Sub txtCitiesAName_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCitiesAName.KeyPress, txtCitiesEName.KeyPress
 
-        Dim z As Short
+        Dim keyAscii As Short
 
-        z = Asc(e.KeyChar)
+        keyAscii = Asc(e.KeyChar)
 
         'Enter
-        If z = 13 Then
+        If keyAscii = 13 Then
             ' Enter moves to the next field, as Tab would.
             SendKeys.Send("{TAB}")
         End If
