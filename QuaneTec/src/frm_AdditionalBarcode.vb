@@ -29,9 +29,9 @@ Public Class frm_AdditionalBarcode
     End Sub
 
     Private Sub btn_RemoveRows_Click(sender As Object, e As EventArgs) Handles btn_RemoveRows.Click
-        Dim z As Integer = gvAdditional.Rows.Count
+        Dim rowCount As Integer = gvAdditional.Rows.Count
 
-        For index As Integer = 0 To z - 1
+        For index As Integer = 0 To rowCount - 1
 
             If (gvAdditional.Rows(index).Selected()) Then
                 ' Deletes the stored code straight away, before the grid row goes, and reports
