@@ -573,8 +573,8 @@ Public Class Frm_Region
     ''' </summary>
     Private Sub txt_No_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txt_No.KeyPress, txt_ArName.KeyPress, txt_DeliveryCompany.KeyPress, txt_EnName.KeyPress, CB_CalculateDeliveryCostInSalesReport.KeyPress, CB_CalculateDeliveryValueinSalesReport.KeyPress, Cmd_Branches.KeyPress, Cmd_Drivers.KeyPress, Cmd_Languages.KeyPress, Cmd_City.KeyPress, Cmd_ReportType.KeyPress, Cmd_Tax.KeyPress, Cmd_ZIPCODE.KeyPress, Cmd_Printer.KeyPress, txt_CompanyPhone.KeyPress
 
-        Dim blnBKSPCE As Short = Asc(e.KeyChar)
-        If blnBKSPCE = 13 Then
+        Dim keyAscii As Short = Asc(e.KeyChar)
+        If keyAscii = 13 Then
             SendKeys.Send("{TAB}")
         End If
         If (e.KeyChar = "+") OrElse (e.KeyChar = ".") OrElse (e.KeyChar = "-") Then
@@ -588,13 +588,13 @@ Public Class Frm_Region
     ''' </summary>
     Private Sub txt_DeleviryVal_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txt_DeleviryVal.KeyPress, txt_DeliveryCost.KeyPress, txt_CopyCount.KeyPress
 
-        Dim blnBKSPCE As Short = Asc(e.KeyChar)
-        If blnBKSPCE = 13 Then
+        Dim keyAscii As Short = Asc(e.KeyChar)
+        If keyAscii = 13 Then
 
             SendKeys.Send("{TAB}")
         Else
 
-            If ((e.KeyChar >= "0" And e.KeyChar <= "9" Or e.KeyChar = "." Or blnBKSPCE = 8)) Then
+            If ((e.KeyChar >= "0" And e.KeyChar <= "9" Or e.KeyChar = "." Or keyAscii = 8)) Then
 
 
                 If ((e.KeyChar = ".") And (sender.Text.IndexOf(".") <> -1) And sender.selectedText = "") Then
