@@ -530,10 +530,10 @@ Public Class frm_Giftvoucher
     End Sub
 
     Private Sub txtOwner_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtOwner.KeyPress
-        Dim ki As Short
-        ki = Asc(e.KeyChar)
+        Dim keyAscii As Short
+        keyAscii = Asc(e.KeyChar)
         ' 13 is Enter. This repeats the ID lookup so a keyboard choice also fills the phone.
-        If ki = 13 Then
+        If keyAscii = 13 Then
             Try
                 Dim ds As DataSet = Customer.GetCustomerInformations_ByID(CInt(txtOwner.SelectedValue), CompID, LocalBranchNo)
                 txtPhone.Text = ds.Tables(0).Rows(0).Item(5).ToString
