@@ -401,11 +401,11 @@ Public Class frm_InvoiceCustomer
     End Sub
 
     Private Sub txtCustName_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCustName.KeyPress, txtCustNo.KeyPress, txtContactSSN.KeyPress, txtContactName.KeyPress, txtNotes.KeyPress, txtMax.KeyPress, txtDiscount.KeyPress, cmbCustStatus.KeyPress, txtContactMob.KeyPress, txtCustSSN.KeyPress, txtCustEMail.KeyPress, txtCustFax.KeyPress, txtCustPhone.KeyPress, txtCustAddress.KeyPress, cmbCustGrp.KeyPress, CB_NeedStamp.KeyPress, cmbPayType.KeyPress, cmbTaxType.KeyPress
-        Dim I As Short
-        I = Asc(e.KeyChar)
+        Dim keyAscii As Short
+        keyAscii = Asc(e.KeyChar)
         ' Enter moves focus to the next control as Tab would. cmbTypePrice is not wired to this
         ' handler.
-        If I = 13 Then SendKeys.Send("{TAB}")
+        If keyAscii = 13 Then SendKeys.Send("{TAB}")
     End Sub
 
     ''' <summary>
@@ -476,9 +476,9 @@ Public Class frm_InvoiceCustomer
     End Sub
 
     Private Sub txtContactEmail_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtContactEmail.KeyPress
-        Dim I As Short
-        I = Asc(e.KeyChar)
-        If I = 13 Then SendKeys.Send("{TAB}")
+        Dim keyAscii As Short
+        keyAscii = Asc(e.KeyChar)
+        If keyAscii = 13 Then SendKeys.Send("{TAB}")
     End Sub
 
     Private Sub frmInvoiceCustomer_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
