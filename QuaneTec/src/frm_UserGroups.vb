@@ -311,11 +311,11 @@ Public Class frm_UserGroups
     End Sub
 
     Private Sub txtUserGroupADesc_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtUserGroupADesc.KeyPress, txtUserGroupEDesc.KeyPress
-        Dim val As Short
+        Dim keyAscii As Short
 
-        val = Asc(e.KeyChar)
+        keyAscii = Asc(e.KeyChar)
         ' Enter moves focus on; in the English box the KeyDown handler also saves on the same key.
-        If val = System.Windows.Forms.Keys.Enter Then System.Windows.Forms.SendKeys.Send("{TAB}")
+        If keyAscii = System.Windows.Forms.Keys.Enter Then System.Windows.Forms.SendKeys.Send("{TAB}")
 
     End Sub
 
