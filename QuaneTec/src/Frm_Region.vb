@@ -55,32 +55,32 @@ Public Class Frm_Region
     Private Sub Load_TreeRegion()
         Dim dts As DataSet
         TreeRegion.Nodes.Clear()
-        Dim RVE, EVE As Integer
+        Dim regionIndex, cityIndex As Integer
         dts = Cities.GetAll_CitiesInformations
-        For EVE = 0 To dts.Tables(0).Rows.Count - 1
-            Dim n As System.Windows.Forms.TreeNode
+        For cityIndex = 0 To dts.Tables(0).Rows.Count - 1
+            Dim cityNode As System.Windows.Forms.TreeNode
             If InterfaceLanguage = InterfaceArabic Then
-                n = New TreeNode(dts.Tables(0).Rows(EVE)(1).ToString)
+                cityNode = New TreeNode(dts.Tables(0).Rows(cityIndex)(1).ToString)
             Else
-                n = New TreeNode(dts.Tables(0).Rows(EVE)(2).ToString)
+                cityNode = New TreeNode(dts.Tables(0).Rows(cityIndex)(2).ToString)
             End If
-            n.Tag = dts.Tables(0).Rows(EVE)(0).ToString
-            Dim tbl As DataTable = POSBuissnes.Region.GetRegion_ByID(dts.Tables(0).Rows(EVE)(0).ToString)
-            For RVE = 0 To tbl.Rows.Count - 1
-                Dim n1 As System.Windows.Forms.TreeNode
+            cityNode.Tag = dts.Tables(0).Rows(cityIndex)(0).ToString
+            Dim tbl As DataTable = POSBuissnes.Region.GetRegion_ByID(dts.Tables(0).Rows(cityIndex)(0).ToString)
+            For regionIndex = 0 To tbl.Rows.Count - 1
+                Dim regionNode As System.Windows.Forms.TreeNode
                 If InterfaceLanguage = InterfaceArabic Then
-                    n1 = New TreeNode(tbl.Rows(RVE)("ArName").ToString)
+                    regionNode = New TreeNode(tbl.Rows(regionIndex)("ArName").ToString)
                 Else
-                    n1 = New TreeNode(tbl.Rows(RVE)("EnName").ToString)
+                    regionNode = New TreeNode(tbl.Rows(regionIndex)("EnName").ToString)
                 End If
 
-                n1.Tag = tbl.Rows(RVE)(0).ToString
-                n.Nodes.Add(n1)
-                n1.ForeColor = Color.Black
+                regionNode.Tag = tbl.Rows(regionIndex)(0).ToString
+                cityNode.Nodes.Add(regionNode)
+                regionNode.ForeColor = Color.Black
             Next
 
-            TreeRegion.Nodes.Add(n)
-            n.ForeColor = Color.BlueViolet
+            TreeRegion.Nodes.Add(cityNode)
+            cityNode.ForeColor = Color.BlueViolet
 
         Next
 
