@@ -144,16 +144,16 @@ Public Class frm_Giftvoucher
     End Sub
 
     Private Sub BtnLogo_Click(sender As Object, e As EventArgs) Handles BtnLogo.Click
-        Dim OFL As New OpenFileDialog
+        Dim openDialog As New OpenFileDialog
         ' Set the file dialog to filter for graphics files.
-        OFL.Filter =
+        openDialog.Filter =
                     "Bitmap |*.bmp| JPG | *.jpg | GIF | *.gif | All Files|*.*"
         ' FilterIndex is 1-based, so 4 selects "All Files".
-        OFL.FilterIndex = 4
-        OFL.RestoreDirectory = True
+        openDialog.FilterIndex = 4
+        openDialog.RestoreDirectory = True
 
-        If OFL.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            Dim returnPath As String = SavingImage(Trim(OFL.FileName))
+        If openDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+            Dim returnPath As String = SavingImage(Trim(openDialog.FileName))
             imgPath.Text = returnPath
             Try
                 ' When SavingImage returns an empty name the path is just the folder, loading
