@@ -907,8 +907,8 @@ Public Class frm_Login
     Private Sub txtPassword_Click(sender As Object, e As EventArgs) Handles txtPassword.Click
         Using frm As New frm_Password(EnableTxt)
             frm.ShowDialog()
-            Dim Val As String = frm.returnVlue
-            txtPassword.Text = Val
+            Dim enteredPassword As String = frm.returnVlue
+            txtPassword.Text = enteredPassword
             Try
                 btnLogin_Click(sender, e)
             Catch
