@@ -1022,9 +1022,9 @@ Public Class frm_Login
                 File.Delete(versionFile)
             End If
             File.Create(versionFile).Dispose()
-            Dim b As New StreamWriter(versionFile, True)
-            b.Write(CStr(Val(Clientversion) - 1))
-            b.Close()
+            Dim versionWriter As New StreamWriter(versionFile, True)
+            versionWriter.Write(CStr(Val(Clientversion) - 1))
+            versionWriter.Close()
             UpdateMass()
         End If
     End Sub
