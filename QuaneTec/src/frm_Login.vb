@@ -2003,14 +2003,14 @@ Public Class frm_Login
     Private Function Get_IPAddressServer(ByVal FileUrl As String) As String
         Dim ConStrDecrypt As String = SharedFunction.Decrypt(FileUrl)
         Dim ip As String = ""
-        Dim dn As String = ""
+        Dim dbName As String = ""
         Dim conStuctArr As String() = ConStrDecrypt.Split(";")
         For Each Str As String In conStuctArr
             Debug.Print(Str)
             If Str.StartsWith("Source=") Then
                 ip = Str.Substring(3)
             ElseIf Str.StartsWith("db=") Then
-                dn = Str.Substring(3)
+                dbName = Str.Substring(3)
             End If
         Next
         Return ip
@@ -2028,9 +2028,9 @@ Public Class frm_Login
     Private Function ReadFileSetupMass() As Boolean
         Dim sr As StreamReader
         sr = New StreamReader(Directory.GetCurrentDirectory() & "\Setup mass.txt")
-        Dim nu As String = sr.ReadLine()
+        Dim setupLine As String = sr.ReadLine()
         sr.Close()
-        Return nu
+        Return setupLine
     End Function
     Private Sub HintPassword()
         Try
