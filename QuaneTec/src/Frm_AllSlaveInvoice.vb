@@ -89,12 +89,12 @@ conyinue:
 
     Private Sub Chk_SelectAll_CheckedChanged(sender As Object, e As EventArgs) Handles Chk_SelectAll.CheckedChanged
         Try
-            Dim sel As Double = 0
+            Dim selectedTotal As Double = 0
             If Chk_SelectAll.Checked Then
                 For i = 0 To gvSlaveInvoice.Rows.Count - 1
 
                     gvSlaveInvoice.Rows(i).Cells("Col_IsSelect").Value = True
-                    sel += gvSlaveInvoice.Rows(i).Cells("Col_TotalPrice").Value * (1 - Convert.ToDouble(gvSlaveInvoice.Rows(i).Cells("Col_DiscountPer").Value))
+                    selectedTotal += gvSlaveInvoice.Rows(i).Cells("Col_TotalPrice").Value * (1 - Convert.ToDouble(gvSlaveInvoice.Rows(i).Cells("Col_DiscountPer").Value))
                 Next
             Else
                 For i = 0 To gvSlaveInvoice.Rows.Count - 1
@@ -102,7 +102,7 @@ conyinue:
                     gvSlaveInvoice.Rows(i).Cells("Col_IsSelect").Value = False
                 Next
             End If
-            lbl_TotalSelect.Text = Format(sel, "0.000")
+            lbl_TotalSelect.Text = Format(selectedTotal, "0.000")
 
         Catch ex As Exception
             Dim er = ErrorCs.Log_Error(Name, "Chk_SelectAll_CheckedChanged", ex, User_ID)
