@@ -81,8 +81,8 @@ Public Class frm_customeraccount
     End Sub
 
     Private Sub txtCustNo_TextChanged(sender As Object, e As EventArgs) Handles txtCustNo.TextChanged
-        Dim P As System.TimeSpan
-        Dim S, D As String
+        Dim elapsed As System.TimeSpan
+        Dim elapsedHours, elapsedDays As String
 
         Dim cusgift As DataSet
 
@@ -97,17 +97,17 @@ Public Class frm_customeraccount
             ' their original order.
             For r As Integer = 0 To (cusgift.Tables(0).Rows.Count - 1)
                 With DV_Gift.Rows(r)
-                    P = DateTime.Now.Subtract(.Cells("Col_Date").Value)
+                    elapsed = DateTime.Now.Subtract(.Cells("Col_Date").Value)
                 End With
 
 
-                D = P.Days.ToString
-                S = P.Hours.ToString
+                elapsedDays = elapsed.Days.ToString
+                elapsedHours = elapsed.Hours.ToString
 
                 ' Green only while less than 12 hours have passed since creation. For example, 11
-                ' h 59 min is green, while 12 h 0 min or 1 day 2 h is red. D and S are strings
+                ' h 59 min is green, while 12 h 0 min or 1 day 2 h is red. elapsedDays and elapsedHours are strings
                 ' that are converted back to numbers for these comparisons.
-                If (D = 0) And (S < 12) Then
+                If (elapsedDays = 0) And (elapsedHours < 12) Then
 
                     DV_Gift.Rows(r).Cells("Col_Barcode").Style.ForeColor = Color.Green
                     DV_Gift.Rows(r).Cells("Col_Date").Style.ForeColor = Color.Green
