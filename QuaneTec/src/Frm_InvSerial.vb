@@ -107,15 +107,15 @@ Public Class Frm_InvSerial
     End Sub
 
     Private Sub btn_Click(sender As Object, e As EventArgs) Handles Btn_Save.Click
-        Dim Cou As Integer = 0
+        Dim tickedCount As Integer = 0
         For i As Integer = 0 To GV_Serial.Rows.Count - 1 Step 1
             If GV_Serial.Rows(i).Cells("SerialTran").Value = True Then
-                Cou = Cou + 1
+                tickedCount = tickedCount + 1
             End If
         Next
         ' The ticked count must equal Qty exactly; for example, Qty 3 with 2 ticked keeps the
         ' dialog open.
-        If Cou <> Qty Then
+        If tickedCount <> Qty Then
             MsgBox("يجب ان عدد المختار يساوي الكميه المطلوبه", vbInformation)
             Exit Sub
         End If
