@@ -285,8 +285,8 @@ Public Class frm_Offers
     End Sub
     Private Sub LinkLabel1_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
         gStoreForm = True
-        Dim l As New frm_Store
-        l.ShowDialog()
+        Dim storeForm As New frm_Store
+        storeForm.ShowDialog()
     End Sub
     Private Sub txtCatEDesc_KeyDown(sender As Object, e As KeyEventArgs) Handles txtOfferEDesc.KeyDown
     End Sub
