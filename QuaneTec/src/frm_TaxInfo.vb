@@ -41,19 +41,19 @@ Public Class frm_TaxInfo
     Private Sub AddNewRecord()
         ' Validation returns True when input is invalid, so True means stop here.
         If Validation() = True Then Exit Sub
-        Dim I As Integer
-        Dim C As New Tax(Val(txtTaxNo.Text), txtTaxARDesc.Text, txtTAXEnDesc.Text, txtTAXPerc.Text, CB_Active.Checked)
-        I = C.AddTax()
+        Dim addResult As Integer
+        Dim newTax As New Tax(Val(txtTaxNo.Text), txtTaxARDesc.Text, txtTAXEnDesc.Text, txtTAXPerc.Text, CB_Active.Checked)
+        addResult = newTax.AddTax()
         ' AddTax results: 0 saved, -1 name already used, 1 failed. On -1 or 1 the form stays in
         ' edit mode so the entry can be corrected.
-        If (I = 0) Then
+        If (addResult = 0) Then
             Dim frm As New frm_Msg(SharedFunction.ChangeMessages("SavedSuccessfully"), False, 0)
             frm.ShowDialog()
-        ElseIf I = -1 Then
+        ElseIf addResult = -1 Then
             Dim frm As New frm_Msg(SharedFunction.ChangeMessages("WorningThisnameAlreadyUsed"), False, 0)
             frm.ShowDialog()
             Exit Sub
-        ElseIf (I = 1) Then
+        ElseIf (addResult = 1) Then
             Dim frm As New frm_Msg(SharedFunction.ChangeMessages("SaveFail"), False, 0)
             frm.ShowDialog()
             Exit Sub
