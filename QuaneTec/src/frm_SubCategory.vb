@@ -317,8 +317,8 @@ Public Class frm_SubCategory
         End If
 
         If TreeSubCategory.SelectedNode.Level = 1 Then
-            Dim Var As Double = Val(TreeSubCategory.SelectedNode.Parent.Tag)
-            FillShortGroupCat(Val(Var), Val(TreeSubCategory.SelectedNode.Tag))
+            Dim parentTag As Double = Val(TreeSubCategory.SelectedNode.Parent.Tag)
+            FillShortGroupCat(Val(parentTag), Val(TreeSubCategory.SelectedNode.Tag))
         End If
     End Sub
 
