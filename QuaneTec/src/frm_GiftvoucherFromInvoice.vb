@@ -133,19 +133,19 @@ Public Class frm_GiftvoucherFromInvoice
         txtCustomerNo.Text = cmbCustomerName.ValueMember.ToString
     End Sub
     Private Sub BtnLogo_Click(sender As System.Object, e As System.EventArgs) Handles BtnLogo.Click
-        Dim imp As New OpenFileDialog
+        Dim openDialog As New OpenFileDialog
 
-        imp.Filter = "Bitmap |*.bmp| JPG | *.jpg | GIF | *.gif | All Files|*.*"
-        imp.FilterIndex = 4
+        openDialog.Filter = "Bitmap |*.bmp| JPG | *.jpg | GIF | *.gif | All Files|*.*"
+        openDialog.FilterIndex = 4
         ' Puts the working directory back after the dialog. The fallback copies in SavingImage
         ' target the Images\Users folder.
-        imp.RestoreDirectory = True
+        openDialog.RestoreDirectory = True
 
-        If imp.ShowDialog = Windows.Forms.DialogResult.OK Then
+        If openDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
 
             ' An empty name, from a declined overwrite, makes the load below fail, and the catch
             ' then clears the picture.
-            Dim img As String = SavingImage(Trim(imp.FileName))
+            Dim img As String = SavingImage(Trim(openDialog.FileName))
             imgPath.Text = img
 
             Try
