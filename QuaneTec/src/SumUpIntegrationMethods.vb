@@ -86,8 +86,7 @@ Public Class SumUpIntegrationMethods
 
             Using streamReader As StreamReader = New StreamReader(response.GetResponseStream())
                 rep1 = streamReader.ReadToEnd()
-                Dim objektResult As SumUpDto = JsonConvert.DeserializeObject(Of SumUpDto)(rep1)
-                Return objektResult
+                Return JsonConvert.DeserializeObject(Of SumUpDto)(rep1)
             End Using
         Catch ex As Exception
             Return New SumUpDto()
@@ -126,8 +125,7 @@ Public Class SumUpIntegrationMethods
 
         Using streamReader As StreamReader = New StreamReader(response.GetResponseStream())
             rep1 = streamReader.ReadToEnd()
-            Dim objektResult As SumUpCheckoutResponse = JsonConvert.DeserializeObject(Of SumUpCheckoutResponse)(rep1)
-            Return objektResult
+            Return JsonConvert.DeserializeObject(Of SumUpCheckoutResponse)(rep1)
         End Using
 
     End Function
