@@ -94,9 +94,7 @@ Public Class SumUpIntegrationMethods
 
     End Function
     Public Shared Function GetCodeFromAPI() As String
-        Dim code As String = ""
-
-        Return code
+        Return ""
     End Function
 
     Public Shared Function CheckoutPayment(token As SumUpDto, amount As Integer, currency As String, email As String) As SumUpCheckoutResponse
