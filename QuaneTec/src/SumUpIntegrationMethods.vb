@@ -82,11 +82,11 @@ Public Class SumUpIntegrationMethods
             End Using
 
             response = CType(httpWebRequest.GetResponse, HttpWebResponse)
-            Dim rep1 As String
+            Dim responseText As String
 
             Using streamReader As StreamReader = New StreamReader(response.GetResponseStream())
-                rep1 = streamReader.ReadToEnd()
-                Return JsonConvert.DeserializeObject(Of SumUpDto)(rep1)
+                responseText = streamReader.ReadToEnd()
+                Return JsonConvert.DeserializeObject(Of SumUpDto)(responseText)
             End Using
         Catch ex As Exception
             Return New SumUpDto()
@@ -119,11 +119,11 @@ Public Class SumUpIntegrationMethods
         End Using
 
         response = CType(httpWebRequest.GetResponse, HttpWebResponse)
-        Dim rep1 As String
+        Dim responseText As String
 
         Using streamReader As StreamReader = New StreamReader(response.GetResponseStream())
-            rep1 = streamReader.ReadToEnd()
-            Return JsonConvert.DeserializeObject(Of SumUpCheckoutResponse)(rep1)
+            responseText = streamReader.ReadToEnd()
+            Return JsonConvert.DeserializeObject(Of SumUpCheckoutResponse)(responseText)
         End Using
 
     End Function
