@@ -908,9 +908,7 @@ Module SharedFunction
     ''' The file stays locked while the returned Bitmap is in use.
     ''' </summary>
     Public Function imgEmptyImage() As Image
-        Dim bp As New Bitmap(sProjectFloders.FullName & "\Images\" & "unknown_car.jpg")
-
-        Return bp
+        Return New Bitmap(sProjectFloders.FullName & "\Images\" & "unknown_car.jpg")
 
     End Function
     Private Function ReadFile(ByVal sPath As String) As Byte()
