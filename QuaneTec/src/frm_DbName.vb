@@ -323,8 +323,7 @@ Public Class frm_DbName
                     Dim json As String = response.Content.ReadAsStringAsync().Result
                     Dim startIndex As Integer = json.IndexOf(":") + 2
                     Dim endIndex As Integer = json.IndexOf("}") - 1
-                    Dim ipAddress As String = json.Substring(startIndex, endIndex - startIndex + 1)
-                    Return ipAddress
+                    Return json.Substring(startIndex, endIndex - startIndex + 1)
                 Else
                     Return "Error retrieving public IP address"
                 End If
