@@ -141,10 +141,10 @@ Public Class frm_Settings
             Dim streamReaderObject As New StreamReader(Directory.GetCurrentDirectory + "\Count.txt")
             Dim StrLine As String = streamReaderObject.ReadLine
             streamReaderObject.Close()
-            Dim In2 As Integer = StrLine
+            Dim storedCount As Integer = StrLine
             Dim StreamWriterObject As New StreamWriter(Directory.GetCurrentDirectory + "\Count.txt")
-            Dim Int3 = In2 + 1
-            StreamWriterObject.WriteLine(CStr(Int3))
+            Dim nextCount = storedCount + 1
+            StreamWriterObject.WriteLine(CStr(nextCount))
             StreamWriterObject.Close()
 
         Catch ex As Exception
