@@ -372,9 +372,9 @@ Public Class Frm_SuperMarketSettings
         Dim settingValue As String
         Dim BaseDirectory As String = IO.Directory.GetCurrentDirectory()
         BaseDirectory = Mid(BaseDirectory, 1, BaseDirectory.LastIndexOf("\"))
-        If SetUpVariable.V_TypeBusns = 1 Then
+        If SetUpVariable.V_TypeBusns = BussType.SuperMarket Then
             BaseDirectory += "\super setting.csv"
-        ElseIf SetUpVariable.V_TypeBusns = 2 Then
+        ElseIf SetUpVariable.V_TypeBusns = BussType.Resturant Then
             BaseDirectory += "\rest setting.csv"
         End If
         Dim MyReader As New Microsoft.VisualBasic.FileIO.TextFieldParser(BaseDirectory)
