@@ -57,7 +57,7 @@ Public Class Frm_DebitCreditPayment
 
         ' A PaymentTypes value of 2 is the Credit value of Deb_Crd_Payment, and only then are the
         ' CVV2 and billing fields shown.
-        If PaymentTypes = 2 Then
+        If PaymentTypes = Deb_Crd_Payment.Credit Then
             lbl_CVV2.Visible = True
             txtCVV2.Visible = True
             lbl_ZipCode.Visible = True
@@ -103,7 +103,7 @@ Public Class Frm_DebitCreditPayment
             ' Only the first and last four digits are shown, so "1234567890123456" becomes
             ' "1234********3456". A number shorter than four characters throws.
             txtCardNo.Text = ccnumber.Substring(0, 4) & "********" & ccnumber.Substring(ccnumber.Length - 4, 4)
-            If PaymentTypes = 2 Then
+            If PaymentTypes = Deb_Crd_Payment.Credit Then
                 Me.ActiveControl = txtCVV2
                 txtCVV2.SelectAll()
                 txtCVV2.Focus()
@@ -131,7 +131,7 @@ Public Class Frm_DebitCreditPayment
         Dim cardExpDate As String = ""
         '----- CREDIT CARD EXPIRATION ----
         cardExpDate = txtMotnth.Text.Trim & txtYear.Text.Trim
-        If PaymentTypes = 2 Then
+        If PaymentTypes = Deb_Crd_Payment.Credit Then
             SumUpIntegrationMethods.amount = amount
             SumUpIntegrationMethods.currency = "USD"
             SumUpIntegrationMethods.email = "payments@store.example"
@@ -306,7 +306,7 @@ Public Class Frm_DebitCreditPayment
 
     Private Sub txtFullName_KeyDown(sender As Object, e As KeyEventArgs) Handles txtFullName.KeyDown
         If e.KeyCode = Keys.Enter Then
-            If PaymentTypes = 2 Then
+            If PaymentTypes = Deb_Crd_Payment.Credit Then
                 txtCVV2.Focus()
                 txtCVV2.SelectAll()
             Else
