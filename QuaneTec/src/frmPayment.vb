@@ -109,7 +109,7 @@ Public Class frmPayment
         cmdCustomer_SelectedValueChanged(sender, e)
         AddHandler cmdCustomer.SelectedIndexChanged, AddressOf cmdCustomer_SelectedValueChanged
 
-        iOrder_Type_No = 1
+        iOrder_Type_No = enmOrderType.Takeaway
         If Not nR_ID = -1 Then
             rdbTable.Checked = True
         End If
