@@ -45,7 +45,7 @@ Public Class frm_CustomerTree
         Dim Main_ID As Integer
         Dim Dr As DataSet
         Dim tree_ID As Integer
-        Dim STR As String = ""
+        Dim pathPrefix As String = ""
         Btn_Main.BackColor = Color.Gold
         Dr = Customer.GetCustomerInformations_ByID(Val(txt_CustID.Text), compID, LocalBranchNo)
         If Dr.Tables(0).Rows.Count > 0 Then
@@ -64,7 +64,7 @@ Public Class frm_CustomerTree
         If CustomerTree.Rows.Count >= 1 Then
 
             For i = 0 To CustomerTree.Rows.Count - 1
-                Dim Qm As String = ""
+                Dim pathPiece As String = ""
                 Dim MyNo As Integer = 0
                 Dim Mylevel As Integer = 0
 
@@ -82,10 +82,10 @@ Public Class frm_CustomerTree
                 GetLevel = Split("-" & Level(i) & "-", "-" & Val(txt_CustID.Text) & "-")
                 If GetLevel.Length > 1 Then
                     For mc = 0 To GetLevel.Length - 1
-                        Qm = ""
-                        Qm = GetLevel(mc)
-                        Qm = STR & GetLevel(mc)
-                        GLevel = Split(Qm, "-")
+                        pathPiece = ""
+                        pathPiece = GetLevel(mc)
+                        pathPiece = pathPrefix & GetLevel(mc)
+                        GLevel = Split(pathPiece, "-")
                         MyNo = GLevel.Length - 1
                     Next
                     ' Rows of Full_Arr are depth and columns are tree rows, so the depth must stay
