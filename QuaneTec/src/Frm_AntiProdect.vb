@@ -81,13 +81,13 @@ Public Class Frm_AntiProdect
                 If gvAlternative.Rows.Count = 0 Then
                     gvAlternative.Rows.Add(dtInformationProdect.Rows(0).Item("P_Barcode"), dtInformationProdect.Rows(0).Item("P_ADesc"))
                 End If
-                Dim BN As Boolean = True
+                Dim notInGrid As Boolean = True
                 For i As Integer = 0 To gvAlternative.Rows.Count - 1
                     If dtInformationProdect.Rows(0).Item("P_Barcode") = gvAlternative.Rows(i).Cells("Col_Barcod").Value Then
-                        BN = False
+                        notInGrid = False
                     End If
                 Next
-                If BN = True Then
+                If notInGrid = True Then
                     gvAlternative.Rows.Add(dtInformationProdect.Rows(0).Item("P_Barcode"), dtInformationProdect.Rows(0).Item("P_ADesc"))
 
                 End If
@@ -114,13 +114,13 @@ Public Class Frm_AntiProdect
                         dtInformationProdect = New DataTable
                     End If
                     If dtInformationProdect.Rows.Count > 0 Then
-                        Dim BN As Boolean = True
+                        Dim notInGrid As Boolean = True
                         For i As Integer = 0 To gvAlternative.Rows.Count - 1
                             If dtInformationProdect.Rows(0).Item("P_Barcode") = gvAlternative.Rows(i).Cells("Col_Barcod").Value Then
-                                BN = False
+                                notInGrid = False
                             End If
                         Next
-                        If BN = True Then
+                        If notInGrid = True Then
                             gvAlternative.Rows.Add(dtInformationProdect.Rows(0).Item("P_Barcode"), dtInformationProdect.Rows(0).Item("P_ADesc"))
                         End If
 
