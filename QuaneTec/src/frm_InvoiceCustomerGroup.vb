@@ -92,8 +92,8 @@ Public Class frm_InvoiceCustomerGroup
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_StripDelete.Click
         If TreeCustomerGroup.SelectedNode.Level = 1 Then
             ' A result of 1 means the group still has customers, so the delete is refused.
-            Dim Bit As Integer = CustomerGroup.CheckChild(Me.TreeCustomerGroup.SelectedNode.Tag, CompID, Me.cmbCustGstatus.SelectedValue)
-            If Bit = 1 Then
+            Dim childCheck As Integer = CustomerGroup.CheckChild(Me.TreeCustomerGroup.SelectedNode.Tag, CompID, Me.cmbCustGstatus.SelectedValue)
+            If childCheck = 1 Then
                 Dim msgForm As frm_Msg = New frm_Msg(SharedFunction.ChangeMessages("CantCancelThisGroupBecauseTheyContainCustomer"), False, 0)
                 msgForm.ShowDialog()
 
