@@ -71,9 +71,9 @@ Public Class frm_points
             Exit Sub
         End If
 
-        Dim Add As Integer
+        Dim addResult As Integer
 
-        Add = PointOfSales.AddPoints_Informations(Me.txtPointNo.Text,
+        addResult = PointOfSales.AddPoints_Informations(Me.txtPointNo.Text,
                                         Me.txtPointNameAr.Text,
                                         Me.txtPointNameEn.Text,
                                          cmbBranchs.SelectedValue,
@@ -86,11 +86,11 @@ Public Class frm_points
                                         txtSecretKey.Text.Trim, CompID)
         ' The server copy is attempted only after the local save returns 1. On 0 the form stays
         ' editable for a retry. Any other value shows no message but still resets the form.
-        If Add = 1 Then
+        If addResult = 1 Then
             AddPointInfoToServer(0)
             Dim frm = New frm_Msg(ChangeMessages("SavedSuccessfully"), False)
             frm.ShowDialog()
-        ElseIf Add = 0 Then
+        ElseIf addResult = 0 Then
             Dim frm = New frm_Msg(ChangeMessages("SaveFail"), False)
             frm.ShowDialog()
             Exit Sub
