@@ -232,11 +232,11 @@ Public Class Frm_AddCustService
             rb_open.Checked = False
         End If
         If IsDBNull(gv_CustomerService.CurrentRow.Cells("col_Duration").Value) = False Then
-            Dim val1 As String = gv_CustomerService.CurrentRow.Cells("col_Duration").Value
-            lblDuration.Text = Val(val1).ToString("0.00")
+            Dim durationText As String = gv_CustomerService.CurrentRow.Cells("col_Duration").Value
+            lblDuration.Text = Val(durationText).ToString("0.00")
             ' The edit box keeps one decimal, so saving an update stores the rounded value. For
             ' example, 12.37 minutes is saved back as 12.4.
-            txtDuration.Text = Val(val1).ToString("0.0")
+            txtDuration.Text = Val(durationText).ToString("0.0")
         Else
             lblDuration.Text = "00:00"
             txtDuration.Text = 0
