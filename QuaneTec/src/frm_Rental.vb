@@ -12,11 +12,11 @@ Public Class frm_Rental
     End Sub
     Private Sub frmRental_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         DG_Custmer.DataSource = POSBuissnes.Customer.GetAll_RentCustomerInformations.Tables(0)
-        Dim TMP As DateTime = DateTime.Now
+        Dim endDate As DateTime = DateTime.Now
         ' The contract end date defaults to one year from now. The dd/MM/yyyy round trip strips
         ' the time of day.
-        TMP = DateAdd(Interval:=DateInterval.Year, Number:=1, DateValue:=CDate(TMP.ToString))
-        Dim _StartDate As Date = CDate(TMP.ToString("dd/MM/yyyy"))
+        endDate = DateAdd(Interval:=DateInterval.Year, Number:=1, DateValue:=CDate(endDate.ToString))
+        Dim _StartDate As Date = CDate(endDate.ToString("dd/MM/yyyy"))
         DateTimePicker3.Text = (_StartDate)
         ' In this mode the form is placed manually against the top edge.
         If bSysIsAutoRepair Then
@@ -42,9 +42,9 @@ Public Class frm_Rental
         End Using
         Try
             DG_Custmer.DataSource = POSBuissnes.Customer.GetAll_RentCustomerInformations.Tables(0)
-            Dim TMP As DateTime = DateTime.Now
-            TMP = DateAdd(Interval:=DateInterval.Year, Number:=1, DateValue:=CDate(TMP.ToString))
-            Dim _StartDate As Date = CDate(TMP.ToString("dd/MM/yyyy"))
+            Dim endDate As DateTime = DateTime.Now
+            endDate = DateAdd(Interval:=DateInterval.Year, Number:=1, DateValue:=CDate(endDate.ToString))
+            Dim _StartDate As Date = CDate(endDate.ToString("dd/MM/yyyy"))
             DateTimePicker3.Text = (_StartDate)
         Catch ex As Exception
 
@@ -387,9 +387,9 @@ Public Class frm_Rental
             ElseIf DG_Payment.Rows.Count = 0 Then
                 ' With no stored schedule, the dates default to today and to one year from today.
                 DateTimePicker1.Value = DateTime.Now
-                Dim TMP As DateTime = DateTime.Now
-                TMP = DateAdd(Interval:=DateInterval.Year, Number:=1, DateValue:=CDate(TMP.ToString))
-                Dim _StartDate As Date = CDate(TMP.ToString("dd/MM/yyyy"))
+                Dim endDate As DateTime = DateTime.Now
+                endDate = DateAdd(Interval:=DateInterval.Year, Number:=1, DateValue:=CDate(endDate.ToString))
+                Dim _StartDate As Date = CDate(endDate.ToString("dd/MM/yyyy"))
                 DateTimePicker3.Text = _StartDate
                 txt_TotalP.Enabled = True
                 txt_paymment.Text = ""
