@@ -43,13 +43,13 @@ Public Class frm_CustomerTree
         Dim CustomerNo As Integer
         Dim Level_ID As Integer
         Dim Main_ID As Integer
-        Dim Dr As DataSet
+        Dim customerInfo As DataSet
         Dim tree_ID As Integer
         Dim pathPrefix As String = ""
         Btn_Main.BackColor = Color.Gold
-        Dr = Customer.GetCustomerInformations_ByID(Val(txt_CustID.Text), compID, LocalBranchNo)
-        If Dr.Tables(0).Rows.Count > 0 Then
-            Btn_Main.Text = Dr.Tables(0).Rows(0).Item(3).ToString
+        customerInfo = Customer.GetCustomerInformations_ByID(Val(txt_CustID.Text), compID, LocalBranchNo)
+        If customerInfo.Tables(0).Rows.Count > 0 Then
+            Btn_Main.Text = customerInfo.Tables(0).Rows(0).Item(3).ToString
         End If
         ListBox1.Items.Clear()
         lb_Tota.Text = "0.00"
@@ -107,9 +107,9 @@ Public Class frm_CustomerTree
         Else
             Btn_Main.BackColor = Color.Wheat
             Btn_Main.Text = Val(txt_CustID.Text)
-            Dr = Customer.GetCustomerInformations_ByID(Val(txt_CustID.Text), compID, LocalBranchNo)
-            If Dr.Tables(0).Rows.Count > 0 Then
-                Btn_Main.Text = Dr.Tables(0).Rows(0).Item(3).ToString
+            customerInfo = Customer.GetCustomerInformations_ByID(Val(txt_CustID.Text), compID, LocalBranchNo)
+            If customerInfo.Tables(0).Rows.Count > 0 Then
+                Btn_Main.Text = customerInfo.Tables(0).Rows(0).Item(3).ToString
             End If
             CreateTreeNodePanel(Full_Arr, Y_Level, X_Level)
 
