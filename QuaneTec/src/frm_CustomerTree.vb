@@ -182,9 +182,9 @@ Public Class frm_CustomerTree
                 SubNode.BackColor = Color.FromArgb(myColurR, myColurG, 250)
 
 
-                Dim DR As DataSet = Customer.GetCustomerInformations_ByID(Matrix(rowCount, i), compID, LocalBranchNo)
-                If DR.Tables(0).Rows.Count > 0 Then
-                    SubNode.Text = DR.Tables(0).Rows(0).Item(3).ToString
+                Dim customerInfo As DataSet = Customer.GetCustomerInformations_ByID(Matrix(rowCount, i), compID, LocalBranchNo)
+                If customerInfo.Tables(0).Rows.Count > 0 Then
+                    SubNode.Text = customerInfo.Tables(0).Rows(0).Item(3).ToString
                 End If
                 ' The click handler reads the customer ID back from Name.
                 SubNode.Name = Matrix(rowCount, i)
