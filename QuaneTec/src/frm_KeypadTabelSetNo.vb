@@ -99,13 +99,13 @@ Public Class frm_KeypadTabelSetNo
         If ok.Text.Length > 0 Then
 
             Dim BllUser As New POSBuissnes.User
-            Dim DR As DataSet
+            Dim userPermissions As DataSet
             BllUser.UserID = variables.WaterID
             If cmdCashier.SelectedValue Is Nothing Then Exit Sub
-            DR = POSBuissnes.User.GetUserPermissionInformations_ByID(cmdCashier.SelectedValue, variables.CompID, variables.LocalBranchNo)
+            userPermissions = POSBuissnes.User.GetUserPermissionInformations_ByID(cmdCashier.SelectedValue, variables.CompID, variables.LocalBranchNo)
             ' Expects at least one row back for the selected waiter; an empty result exits silently.
-            If DR Is Nothing OrElse DR.Tables.Count = 0 OrElse DR.Tables(0).Rows.Count = 0 Then Exit Sub
-            Dim Password = DR.Tables(0).Rows(0).Item("PasswordDeleteItems").ToString
+            If userPermissions Is Nothing OrElse userPermissions.Tables.Count = 0 OrElse userPermissions.Tables(0).Rows.Count = 0 Then Exit Sub
+            Dim Password = userPermissions.Tables(0).Rows(0).Item("PasswordDeleteItems").ToString
             ' Accepts either the selected waiter's own password or the master password.
             If Password = ok.Text Or modGame.PasswordDeleteItems = ok.Text Then
             Else
