@@ -40,7 +40,7 @@ Public Class BankData
         Finally
 
             ' 1 is ConnectionState.Open. Close runs only when Open succeeded.
-            If conn.State = 1 Then
+            If conn.State = ConnectionState.Open Then
                 conn.Close()
             End If
 
@@ -76,7 +76,7 @@ Public Class BankData
 
         Finally
 
-            If conn.State = 1 Then
+            If conn.State = ConnectionState.Open Then
                 conn.Close()
             End If
 
@@ -108,7 +108,7 @@ Public Class BankData
 
         Finally
 
-            If conn.State = 1 Then
+            If conn.State = ConnectionState.Open Then
                 conn.Close()
             End If
 
@@ -189,7 +189,7 @@ Public Class BankData
         Catch ex As Exception
 
         Finally
-            If conn.State = 1 Then
+            If conn.State = ConnectionState.Open Then
                 conn.Close()
             End If
         End Try

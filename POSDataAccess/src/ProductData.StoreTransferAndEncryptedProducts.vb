@@ -350,8 +350,7 @@ Partial Public Class ProductData
         Catch ex As Exception
             Return 1
         Finally
-            ' State 1 is ConnectionState.Open.
-            If EncryptProductCon.State = 1 Then
+            If EncryptProductCon.State = ConnectionState.Open Then
                 EncryptProductCon.Close()
             End If
         End Try
@@ -461,7 +460,7 @@ Partial Public Class ProductData
         Catch ex As Exception
             Return 1
         Finally
-            If Con.State = 1 Then
+            If Con.State = ConnectionState.Open Then
                 Con.Close()
             End If
         End Try
@@ -492,7 +491,7 @@ Partial Public Class ProductData
         Catch ex As Exception
             Return 1
         Finally
-            If EncryptProductCon.State = 1 Then
+            If EncryptProductCon.State = ConnectionState.Open Then
                 EncryptProductCon.Close()
             End If
         End Try
