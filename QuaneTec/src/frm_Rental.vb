@@ -16,8 +16,8 @@ Public Class frm_Rental
         ' The contract end date defaults to one year from now. The dd/MM/yyyy round trip strips
         ' the time of day.
         endDate = DateAdd(Interval:=DateInterval.Year, Number:=1, DateValue:=CDate(endDate.ToString))
-        Dim _StartDate As Date = CDate(endDate.ToString("dd/MM/yyyy"))
-        DateTimePicker3.Text = (_StartDate)
+        Dim endDay As Date = CDate(endDate.ToString("dd/MM/yyyy"))
+        DateTimePicker3.Text = (endDay)
         ' In this mode the form is placed manually against the top edge.
         If bSysIsAutoRepair Then
             Me.StartPosition = FormStartPosition.Manual
@@ -44,8 +44,8 @@ Public Class frm_Rental
             DG_Custmer.DataSource = POSBuissnes.Customer.GetAll_RentCustomerInformations.Tables(0)
             Dim endDate As DateTime = DateTime.Now
             endDate = DateAdd(Interval:=DateInterval.Year, Number:=1, DateValue:=CDate(endDate.ToString))
-            Dim _StartDate As Date = CDate(endDate.ToString("dd/MM/yyyy"))
-            DateTimePicker3.Text = (_StartDate)
+            Dim endDay As Date = CDate(endDate.ToString("dd/MM/yyyy"))
+            DateTimePicker3.Text = (endDay)
         Catch ex As Exception
 
         End Try
@@ -389,8 +389,8 @@ Public Class frm_Rental
                 DateTimePicker1.Value = DateTime.Now
                 Dim endDate As DateTime = DateTime.Now
                 endDate = DateAdd(Interval:=DateInterval.Year, Number:=1, DateValue:=CDate(endDate.ToString))
-                Dim _StartDate As Date = CDate(endDate.ToString("dd/MM/yyyy"))
-                DateTimePicker3.Text = _StartDate
+                Dim endDay As Date = CDate(endDate.ToString("dd/MM/yyyy"))
+                DateTimePicker3.Text = endDay
                 txt_TotalP.Enabled = True
                 txt_paymment.Text = ""
                 txt_sub.Text = ""
