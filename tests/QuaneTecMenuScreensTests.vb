@@ -269,4 +269,26 @@ Public Class QuaneTecMenuScreensTests
     Private Function Descendants(ByVal c As Control) As IEnumerable(Of Control)
         Return c.Controls.Cast(Of Control)().SelectMany(Function(k) {k}.Concat(Descendants(k)))
     End Function
+
+    ' An expense deleted on its screen goes alone: another branch's expense of the same number stays.
+    <Fact>
+    Public Sub DeletedExpenseLeavesAnotherBranchsExpenseOfTheSameNumber()
+        For Each branch In {1, 2}
+            db.Scalar("INSERT INTO Expenses (Exp_ID, Exp_Type_No, Exp_Value, Exp_Notes, Exp_Date, Point_Deducte, Point_ID, UserNo, CompID, BranchID) VALUES (68, 61, 5, N'bin bags', GETDATE(), 0, 1, 1, 1, " & branch & ")")
+        Next
+        OnSta(Sub()
+                  Using frm As New frm_Expenses
+                      frm.Show()
+                      Dim row = frm.gvExpenses.Rows.Cast(Of DataGridViewRow)().Single(Function(r) r.Cells("Exp_ID").Value.ToString = "68")
+                      CallPrivate(frm, "gvExpenses_CellClick", frm.gvExpenses, New DataGridViewCellEventArgs(0, row.Index))
+                      Dim yes As New Windows.Forms.Timer With {.Interval = 200, .Enabled = True}
+                      AddHandler yes.Tick, Sub() Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList().ForEach(Sub(f) f.DialogResult = DialogResult.Yes)
+                      WhenOpen(Of frm_Msg)(Sub(m) m.Close())
+                      frm.btn_StripDelete.PerformClick()
+                      yes.Dispose()
+                  End Using
+              End Sub)
+        Assert.Equal(0, CInt(db.Scalar("SELECT COUNT(*) FROM Expenses WHERE Exp_ID = 68 AND BranchID = 1")))
+        Assert.Equal(1, CInt(db.Scalar("SELECT COUNT(*) FROM Expenses WHERE Exp_ID = 68 AND BranchID = 2")))
+    End Sub
 End Class

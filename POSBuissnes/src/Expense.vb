@@ -178,8 +178,8 @@ Public Class Expense
     ''' <param name="expID"></param>
     ''' <remarks></remarks>
     Public Shared Function RemoveExpense(ByVal expID As Integer)
-        ' Deletes by ID alone. No point or user is checked here.
-        Return ExpenseData.DeleteExpense(expID)
+        ' Deletes the program's company and branch's expense of that ID. No point or user is checked here.
+        Return ExpenseData.DeleteExpense(expID, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
 
     ''' <summary>

@@ -3,7 +3,7 @@ Imports POSBuissnes
 
 ''' <summary>
 ''' Shared data-access methods for the Expenses table. Most queries are scoped by CompID and
-''' BranchID. The delete and the caller-supplied connection sum are not.
+''' BranchID. The caller-supplied connection sum is not.
 ''' </summary>
 Public Class ExpenseData
 
@@ -115,15 +115,16 @@ Public Class ExpenseData
         End Try
     End Function
 
-    Public Shared Function DeleteExpense(ByVal ExpID As Integer)
+    Public Shared Function DeleteExpense(ByVal ExpID As Integer, CompID As Integer, BranchID As Integer)
         Dim Conn As New SqlConnection(ConStr)
         Dim cmd As New SqlCommand
         cmd.Connection = Conn
         cmd.CommandType = CommandType.StoredProcedure
-        ' The row is chosen by ExpID alone; any company or branch scoping is left to the stored
-        ' procedure.
+        ' Exp_ID is numbered per company and branch, so the row is chosen by all three.
         cmd.CommandText = "SP_Delete_Expense"
         cmd.Parameters.AddWithValue("@ExpID", ExpID)
+        cmd.Parameters.AddWithValue("@CompID", CompID)
+        cmd.Parameters.AddWithValue("@BranchID", BranchID)
         Try
             Conn.Open()
             cmd.ExecuteNonQuery()

@@ -4245,10 +4245,10 @@ BEGIN
 END
 GO
 -- Expenses (ExpenseData, ExpenseTypeData): RETURN 1 when a type still has expenses.
-CREATE PROCEDURE [dbo].[SP_Delete_Expense] @ExpID int = NULL
+CREATE PROCEDURE [dbo].[SP_Delete_Expense] @ExpID int = NULL, @CompID int = NULL, @BranchID int = NULL
 AS
 BEGIN
-    DELETE FROM Expenses WHERE Exp_ID = @ExpID;
+    DELETE FROM Expenses WHERE Exp_ID = @ExpID AND CompID = @CompID AND BranchID = @BranchID;
 END
 GO
 CREATE PROCEDURE [dbo].[SP_Delete_ExpensesTypes] @CompID int = NULL, @BranchID int = NULL, @ExpTypeID int = NULL
