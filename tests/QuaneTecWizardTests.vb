@@ -73,4 +73,27 @@ Public Class QuaneTecWizardTests
         Assert.Equal(2, CInt(db.Scalar("SELECT COUNT(*) FROM DailyWork WHERE User_ID = 1")))
         Assert.Equal(1, CInt(db.Scalar("SELECT COUNT(*) FROM DailyWork WHERE User_ID = 1 AND Check_Out IS NULL")))
     End Sub
+
+    ' A closed cashier's automatic login, with the messages set to sound only, opens no sales screen.
+    <Fact>
+    Public Sub ClosedCashiersAutomaticLoginOpensNoSalesScreen()
+        db.Scalar("INSERT INTO Users (Users_ID, User_Login_Name, User_Pw, User_Full_Name, User_Group_No, User_Status, Language_ID, CompID, BranchID) VALUES (72, N'closed', N'1', N'Closed cashier', 2, 2, 1, 1, 1)")
+        db.Scalar("INSERT INTO UserPremissions (User_ID, CompID, BranchID) VALUES (72, 1, 1)")
+        Dim opened As Boolean = True
+        db.InFolder(Sub() Screens.OnSta(Sub()
+                                            GetType(frm_Login).Assembly.GetType("QuaneTec.modGame").GetField("DisplayMessagesMethod").SetValue(Nothing, CShort(1))
+                                            Using login As New frm_Login
+                                                GetType(frm_Login).GetField("allowtoUseThisProgram", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(login, True)
+                                                login.cmdUsersName.DataSource = User.GetAll_CasherInformations(1, 1).Tables(0)
+                                                login.cmdUsersName.ValueMember = "Users_ID"
+                                                login.cmdUsersName.SelectedValue = 72
+                                                login.txtPassword.Text = User.GetCasherInformations_ByID(72, 1, 1)
+                                                Screens.CallPrivate(login, "loginto")
+                                                Dim fronts = Application.OpenForms.OfType(Of frmFrontOffice)().ToList()
+                                                opened = fronts.Any()
+                                                fronts.ForEach(Sub(f) f.Dispose())
+                                            End Using
+                                        End Sub))
+        Assert.False(opened)
+    End Sub
 End Class

@@ -665,8 +665,8 @@ Public Class frm_Login
                             PlayAudioMethod("ClosedAccount.wav")
                             If DisplayMessagesMethod = 0 Or DisplayMessagesMethod = 2 Then
                                 ShowMessage("UserAccountClosed")
-                                Exit Sub
                             End If
+                            Exit Sub
                         Else
                             My.Settings.UserGroup = dtUserInformation.Rows(0)("User_Group_No")
                         End If
