@@ -225,4 +225,16 @@ Public Class POSBuissnesTests
         Assert.Equal("10", xml.GetElementsByTagName("cbc:PayableAmount")(0).InnerText)
     End Sub
 
+
+    ' The automated deletion of the hold tables takes the program's branch's holds from 1000 on.
+    <Fact>
+    Public Sub AutomatedHoldDeletionTakesTheProgramsBranchsHolds()
+        Exec("INSERT INTO Hold_Table (Hold_Number, Hold_Status, CompID, BranchID) VALUES (1001, 1, 1, 1)")
+        Exec("INSERT INTO Hold_Table (Hold_Number, Hold_Status, CompID, BranchID) VALUES (1002, 1, 1, 1)")
+        fx.InFolder(Sub()
+                        Call New A_SharedClass().AutomatedDeletionHold_Table()
+                        Call New clsShared().AutomatedDeletionHold_Table()
+                        Assert.Equal(0, CInt(fx.Scalar("SELECT COUNT(*) FROM Hold_Table WHERE Hold_Number IN (1001, 1002)")))
+                    End Sub)
+    End Sub
 End Class

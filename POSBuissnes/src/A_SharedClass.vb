@@ -617,7 +617,7 @@ Public Class A_SharedClass
 #Region "Automated deletion of the Hold_Table :"
     Public Function AutomatedDeletionHold_Table()
         Dim IsCome As Boolean = False
-        Dim Copanyinfo As New stCompanyInfo
+        Dim Copanyinfo As New stCompanyInfo With {.compId = PrintCrystalReport.r_CompID, .branchId = PrintCrystalReport.r_BranchID}
         Try
             IsCome = Hold_Table.DeleteAllBlack(1000, Copanyinfo.compId, Copanyinfo.branchId)
         Catch ex As Exception

@@ -614,7 +614,7 @@ Public Class clsShared
 
     Public Function AutomatedDeletionHold_Table() As Object
         Dim _boolRemoveAllOffes As Boolean = False
-        Dim _stCompInfo As stCompanyInfo
+        Dim _stCompInfo As New stCompanyInfo With {.compId = PrintCrystalReport.r_CompID, .branchId = PrintCrystalReport.r_BranchID}
         Try
             _boolRemoveAllOffes = Hold_Table.DeleteAllBlack(1000, _stCompInfo.compId, _stCompInfo.branchId)
 
