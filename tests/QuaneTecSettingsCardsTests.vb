@@ -282,4 +282,41 @@ Public Class QuaneTecSettingsCardsTests
                   End Using
               End Sub)
     End Sub
+
+    ' A region that no customer has is deleted from its card once the question is answered Yes.
+    <Fact>
+    Public Sub RegionThatNoCustomerHasIsDeleted()
+        POSDataAccess.RegionData.Region_Insert(2831, 1, "West", "West", "0", "0", "", "", "1", False, False, True, 0, 1, 1, "", 1, 0, 1)
+        OnSta(Sub()
+                  Using card As New Frm_Region
+                      card.Show()
+                      card.TreeRegion.SelectedNode = card.TreeRegion.Nodes.Cast(Of TreeNode)().SelectMany(Function(c) c.Nodes.Cast(Of TreeNode)()).First(Function(n) CInt(n.Tag) = 2831)
+                      AnswerYes()
+                      WhenOpen(Of frm_Msg)(Sub(m) m.Close())
+                      card.btn_StripDelete.PerformClick()
+                  End Using
+              End Sub)
+        Assert.Equal(0, CInt(db.Scalar("SELECT COUNT(*) FROM Tbl_Region WHERE ID = 2831")))
+    End Sub
+
+    ' A main category renamed on its card keeps the same number's row of another company as it was.
+    <Fact>
+    Public Sub MainCategoryRenamedOnItsCardLeavesAnotherCompanysRow()
+        db.Scalar("INSERT INTO MainCategories (Cat_ID, Cat_ADesc, Cat_EDesc, CompID, BranchID) VALUES (2832, N'Drinks', N'Drinks', 1, 1)")
+        db.Scalar("INSERT INTO MainCategories (Cat_ID, Cat_ADesc, Cat_EDesc, CompID, BranchID) VALUES (2832, N'Drinks', N'Drinks', 2, 1)")
+        OnSta(Sub()
+                  Using card As New frm_MainCategory
+                      card.Show()
+                      card.TreeMainCategory.SelectedNode = card.TreeMainCategory.Nodes(0).Nodes.Cast(Of TreeNode)().First(Function(n) CInt(n.Tag) = 2832)
+                      card.btn_StripUpdate.PerformClick()
+                      card.txtCatADesc.Text = "Juices"
+                      card.txtCatEDesc.Text = "Juices"
+                      AnswerYes()
+                      WhenOpen(Of frm_Msg)(Sub(m) m.Close())
+                      card.btn_StripSave.PerformClick()
+                  End Using
+              End Sub)
+        Assert.Equal("Juices", db.Scalar("SELECT Cat_EDesc FROM MainCategories WHERE Cat_ID = 2832 AND CompID = 1"))
+        Assert.Equal("Drinks", db.Scalar("SELECT Cat_EDesc FROM MainCategories WHERE Cat_ID = 2832 AND CompID = 2"))
+    End Sub
 End Class

@@ -617,7 +617,8 @@ Public Class Frm_Region
     Private Function ValidationDelete() As Boolean
         Dim DT As DataTable
         ValidationDelete = False
-        DT = POSBuissnes.Region.selectRegion_ByID(Val(txt_No.Text))
+        ' True (in use, not deleted) while a customer has the region.
+        DT = POSBuissnes.Region.GetCustInfoBy_Region(Val(txt_No.Text))
         If DT.Rows.Count = 0 Then
             Return False
         Else
