@@ -51,17 +51,17 @@ Public Class MainCategory
     End Function
 
     ''' <summary>
-    ''' Only the id and the two descriptions are sent. Company and branch are not part of an update.
+    ''' Changes the two descriptions of the category of this number in this company and branch only.
     ''' </summary>
-    Public Shared Function ModifyMainCategory(catID As Integer, catADesc As String, catEDesc As String) As Object
-        ModifyMainCategory = UpdateMainCategory(catID, PrintCrystalReport.r_BranchID, catADesc, catEDesc)
+    Public Shared Function ModifyMainCategory(catID As Integer, catADesc As String, catEDesc As String, CompId As Integer, BranchId As Integer) As Object
+        ModifyMainCategory = UpdateMainCategory(catID, BranchId, catADesc, catEDesc, CompId)
     End Function
 
     ''' <summary>
     ''' Does not call CheckChild itself.
     ''' </summary>
-    Public Shared Function RemoveMainCategory(catID As Integer) As Object
-        RemoveMainCategory = DeleteMainCategory(catID)
+    Public Shared Function RemoveMainCategory(catID As Integer, CompId As Integer, BranchId As Integer) As Object
+        RemoveMainCategory = DeleteMainCategory(catID, CompId, BranchId)
     End Function
 
     Public Shared Function GetAll_MainCategoryInformations(CompId As Integer, BranchId As Integer) As DataSet

@@ -41,7 +41,8 @@ Public Class MainCategoryData
  Public Shared Function UpdateMainCategory(ByVal CatID As Integer, _
                                            ByVal BranchID As Integer, _
                                            ByVal CatADesc As String, _
-                                           ByVal CatEDesc As String)
+                                           ByVal CatEDesc As String, _
+                                           ByVal CompID As Integer)
      Dim Con As New SqlConnection(ConStr)
      Dim objCommand As New SqlCommand
 
@@ -52,6 +53,7 @@ Public Class MainCategoryData
      objCommand.Parameters.AddWithValue("@BranchID", BranchID)
      objCommand.Parameters.AddWithValue("@CatADesc", CatADesc)
      objCommand.Parameters.AddWithValue("@CatEDesc", CatEDesc)
+     objCommand.Parameters.AddWithValue("@CompID", CompID)
      Try
          Con.Open()
          objCommand.ExecuteNonQuery()
@@ -64,7 +66,7 @@ Public Class MainCategoryData
      End Try
  End Function
 
- Public Shared Function DeleteMainCategory(ByVal CatID As Integer)
+ Public Shared Function DeleteMainCategory(ByVal CatID As Integer, ByVal CompID As Integer, ByVal BranchID As Integer)
      Dim Con As New SqlConnection(ConStr)
      Dim objCommand As New SqlCommand
 
@@ -72,6 +74,8 @@ Public Class MainCategoryData
      objCommand.CommandType = CommandType.StoredProcedure
      objCommand.CommandText = "SP_Delete_MainCategory"
      objCommand.Parameters.AddWithValue("@CatID", CatID)
+     objCommand.Parameters.AddWithValue("@CompID", CompID)
+     objCommand.Parameters.AddWithValue("@BranchID", BranchID)
      Try
          Con.Open()
          objCommand.ExecuteNonQuery()

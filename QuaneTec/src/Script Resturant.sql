@@ -2943,18 +2943,21 @@ CREATE PROCEDURE [dbo].[SP_Update_MainCategory]
     @CatID int,
     @BranchID int,
     @CatADesc nvarchar(255),
-    @CatEDesc nvarchar(255)
+    @CatEDesc nvarchar(255),
+    @CompID int = NULL
 AS
 BEGIN
-    UPDATE MainCategories SET Cat_ADesc = @CatADesc, Cat_EDesc = @CatEDesc WHERE Cat_ID = @CatID AND BranchID = @BranchID;
+    UPDATE MainCategories SET Cat_ADesc = @CatADesc, Cat_EDesc = @CatEDesc WHERE Cat_ID = @CatID AND CompID = @CompID AND BranchID = @BranchID;
 END
 
 GO
 CREATE PROCEDURE [dbo].[SP_Delete_MainCategory]
-    @CatID int = NULL
+    @CatID int = NULL,
+    @CompID int = NULL,
+    @BranchID int = NULL
 AS
 BEGIN
-    DELETE FROM [MainCategories] WHERE Cat_ID = @CatID;
+    DELETE FROM [MainCategories] WHERE Cat_ID = @CatID AND CompID = @CompID AND BranchID = @BranchID;
 END
 
 GO

@@ -306,8 +306,8 @@ Public Class frm_MainCategory
         msgresult = MessageBox.Show(ChangeMessages("AreYouSureYouWantToUpdateInformation"), ChangeMessages("EditRecord"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, _
                        MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign)
         If msgresult = MsgBoxResult.Yes Then
-            ' Only the number and the two names are passed; no company or branch.
-            Call MainCategory.ModifyMainCategory(Val(txtCatNo.Text), txtCatADesc.Text, txtCatEDesc.Text)
+            ' The number's row in the company and the branch shown is changed.
+            Call MainCategory.ModifyMainCategory(Val(txtCatNo.Text), txtCatADesc.Text, txtCatEDesc.Text, CompID, cmbBranches.SelectedValue)
             Dim frmMsg = New frm_Msg(ChangeMessages("UpdateSuccessfully"), False, 0)
             frmMsg.ShowDialog()
             ClearComponetns()
@@ -327,7 +327,7 @@ Public Class frm_MainCategory
 
             If msgresult = MsgBoxResult.Yes Then
 
-                Call MainCategory.RemoveMainCategory(Val(txtCatNo.Text))
+                Call MainCategory.RemoveMainCategory(Val(txtCatNo.Text), CompID, cmbBranches.SelectedValue)
                 Dim frmMsg = New frm_Msg(ChangeMessages("DeleteSuccessfully"), False, 0)
                 frmMsg.ShowDialog()
                 ClearComponetns()
