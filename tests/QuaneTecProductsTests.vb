@@ -234,4 +234,21 @@ Public Class QuaneTecProductsTests
             db.Scalar("DELETE FROM SettingsProgram WHERE ID = 38 AND CompID = 2")
         End Try
     End Sub
+    ' An extra barcode deleted from another branch's list goes from that branch, not from this one.
+    <Fact>
+    Public Sub ExtraBarcodeDeletedFromAnotherBranchsList()
+        db.Scalar("INSERT INTO Additional_Barcode (additional_barcode, main_barcode, CompID, BranchID) VALUES ('7120002', '7120001', 1, 1)")
+        db.Scalar("INSERT INTO Additional_Barcode (additional_barcode, main_barcode, CompID, BranchID) VALUES ('7120002', '7120001', 1, 2)")
+        OnSta(Sub()
+                  gModule.AddBarcode_Arr = New ArrayList
+                  Using list As New frm_AdditionalBarcode(2) With {.MainBarcode = "7120001"}
+                      list.Show()
+                      list.gvAdditional.Rows(0).Selected = True
+                      WhenOpen(Of frm_Msg)(Sub(m) m.Close())
+                      list.btn_RemoveRows.PerformClick()
+                  End Using
+              End Sub)
+        Assert.Equal(0, CInt(db.Scalar("SELECT COUNT(*) FROM Additional_Barcode WHERE additional_barcode = '7120002' AND BranchID = 2")))
+        Assert.Equal(1, CInt(db.Scalar("SELECT COUNT(*) FROM Additional_Barcode WHERE additional_barcode = '7120002' AND BranchID = 1")))
+    End Sub
 End Class

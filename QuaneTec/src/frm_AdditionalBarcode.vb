@@ -10,8 +10,7 @@ Public Class frm_AdditionalBarcode
 
         InitializeComponent()
 
-        ' Used only to load the list. The lookup and delete calls take variables.LocalBranchNo
-        ' instead.
+        ' The branch of the list: loading, the lookup and delete all take it.
         BranchNo = _BranchNo
 
     End Sub
@@ -36,7 +35,7 @@ Public Class frm_AdditionalBarcode
             If (gvAdditional.Rows(index).Selected()) Then
                 ' Deletes the stored code straight away, before the grid row goes, and reports
                 ' each success.
-                If POSBuissnes.Product.DeleteAdditionalBarcode(gvAdditional.Rows(index).Cells("Col_AdditionalBarcode").Value.ToString, variables.CompID, variables.LocalBranchNo) Then
+                If POSBuissnes.Product.DeleteAdditionalBarcode(gvAdditional.Rows(index).Cells("Col_AdditionalBarcode").Value.ToString, variables.CompID, BranchNo) Then
                     Dim msg As New frm_Msg((SharedFunction.ChangeMessages("DeleteAdditonal")) & " " & gvAdditional.Rows(index).Cells("Col_AdditionalBarcode").Value.ToString, False, 0)
                     msg.ShowDialog()
                     msg.Dispose()
@@ -120,7 +119,7 @@ Public Class frm_AdditionalBarcode
         End If
         If bl_GridTakeBarcode = False Then
             Dim dt As New DataTable
-            dt = POSBuissnes.Product.TestAdditionalCode(txtBarcod.Text.Trim, variables.CompID, variables.LocalBranchNo)
+            dt = POSBuissnes.Product.TestAdditionalCode(txtBarcod.Text.Trim, variables.CompID, BranchNo)
             If dt.Rows.Count > 0 Then
                 bl_GridTakeBarcode = True
             End If
