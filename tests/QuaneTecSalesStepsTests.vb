@@ -229,4 +229,24 @@ Public Class QuaneTecSalesStepsTests
                           End Using
                       End Sub)
     End Sub
+
+    ' Update and Delete pressed on the group card while no group is picked ask for one.
+    <Fact>
+    Public Sub TableGroupCardAsksForAGroupWhenNoneIsPicked()
+        Dim asked As Integer
+        Screens.OnSta(Sub()
+                          Using card As New frm_GroupTableBilliards
+                              card.Show()
+                              card.treeGroupsTables.SelectedNode = Nothing
+                              For Each button In {card.btn_StripUpdate, card.btn_StripDelete}
+                                  Screens.WhenOpen(Of frm_Msg)(Sub(m)
+                                                                   asked += 1
+                                                                   m.Close()
+                                                               End Sub)
+                                  button.PerformClick()
+                              Next
+                          End Using
+                      End Sub)
+        Assert.Equal(2, asked)
+    End Sub
 End Class

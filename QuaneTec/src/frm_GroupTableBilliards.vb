@@ -79,7 +79,7 @@ Public Class frm_GroupTableBilliards
     Private Sub btnUpdate_Click(sender As Object, e As EventArgs) Handles btn_StripUpdate.Click
 
         ' Tag > 0 is a late-bound comparison that converts the string id to a number.
-        If treeGroupsTables.SelectedNode.Tag > 0 Then
+        If treeGroupsTables.SelectedNode IsNot Nothing AndAlso treeGroupsTables.SelectedNode.Tag > 0 Then
             Opr = "Edit"
             EnableButtons()
             EnableControls()
@@ -97,7 +97,7 @@ Public Class frm_GroupTableBilliards
 
     Private Sub btnDelete_Click(sender As Object, e As EventArgs) Handles btn_StripDelete.Click
 
-        If treeGroupsTables.SelectedNode.Tag > 0 Then
+        If treeGroupsTables.SelectedNode IsNot Nothing AndAlso treeGroupsTables.SelectedNode.Tag > 0 Then
             DeleteRecord()
         Else
             Dim frmmsg As New frm_Msg(ChangeMessages("Pleasechoosethegroup"), False, 0)
