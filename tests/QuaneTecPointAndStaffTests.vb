@@ -129,4 +129,20 @@ Public Class QuaneTecPointAndStaffTests
                       End Sub)
         Assert.Equal("Cola", described)
     End Sub
+
+    ' A point's settings saved with a mistyped branch number keep what was stored for the point.
+    <Fact>
+    Public Sub PointSettingsSavedWithAMistypedBranchKeepTheStoredOnes()
+        PointOfSales.AddPoints_Informations("2833", "Till 2833", "Till 2833", 1, "till2833", "", "", "", "", "", "", 1)
+        OnSta(Sub()
+                  Using frm As New Frm_PointSettings2(Nothing)
+                      frm.Show()
+                      frm.txtPontNo.Text = "2833"
+                      frm.txtBranchNo.Text = "1x"
+                      frm.txtPointDescption.Text = "Bar"
+                      Record.Exception(Sub() frm.btn_Next.PerformClick())
+                  End Using
+              End Sub)
+        Assert.Equal("Till 2833", db.Scalar("SELECT Point_AName FROM Points_Informations WHERE Point_ID = '2833'"))
+    End Sub
 End Class

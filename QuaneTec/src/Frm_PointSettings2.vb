@@ -38,15 +38,17 @@ Public Class Frm_PointSettings2
         'Update Setting 
         Dim RetVal As Integer
 
-        'delete Previous Settings 
-        RetVal = POSBuissnes.PointOfSales.DeletePoints_Informations(Val(txtPontNo.Text.Trim), Val(txtBranchNo.Text))
+        'update the stored Settings in place, so a failed save leaves them as they were
+        If POSBuissnes.PointOfSales.SelectPoints_InformationsInformations_ByID(Val(txtPontNo.Text.Trim), 1, Val(txtBranchNo.Text)).Rows.Count > 0 Then
+            RetVal = POSBuissnes.PointOfSales.UpdatePoints_Informations(txtPontNo.Text, txtPointDescption.Text, txtPointDescption.Text, txtBranchNo.Text, txtComputerName.Text, txtComputerName.Text.Trim(), "", "", "", "", "", 1)
+        Else
+            'insert new Settings 
+            RetVal = POSBuissnes.PointOfSales.AddPoints_Informations(txtPontNo.Text, txtPointDescption.Text, txtPointDescption.Text, txtBranchNo.Text, txtComputerName.Text, txtComputerName.Text.Trim(), "", "", "", "", "", 1)
+        End If
 
-        'insert new Settings 
-        RetVal = POSBuissnes.PointOfSales.AddPoints_Informations(txtPontNo.Text, txtPointDescption.Text, txtPointDescption.Text, txtBranchNo.Text, txtComputerName.Text, txtComputerName.Text.Trim(), "", "", "", "", "", 1)
 
-
-        ' Only the add result decides this; the delete result is overwritten. Any value other than
-        ' 1 is reported as a duplicate ID.
+        ' Only the update or add result decides this. Any value other than 1 is reported as a
+        ' duplicate ID.
         If RetVal <> 1 Then
             Dim frm As New frm_Msg("Duplicate point ID", False, 0)
             frm.ShowDialog()
