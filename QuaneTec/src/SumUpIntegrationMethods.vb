@@ -97,7 +97,7 @@ Public Class SumUpIntegrationMethods
         Return ""
     End Function
 
-    Public Shared Function CheckoutPayment(token As SumUpDto, amount As Integer, currency As String, email As String) As SumUpCheckoutResponse
+    Public Shared Function CheckoutPayment(token As SumUpDto, amount As Decimal, currency As String, email As String) As SumUpCheckoutResponse
         Dim merchantId As String = System.Configuration.ConfigurationManager.AppSettings("SumUpMerchantID")
         Dim checkout_reference As Guid = Guid.NewGuid()
         Dim jsonObject As JObject = New JObject()
