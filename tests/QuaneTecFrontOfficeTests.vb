@@ -605,6 +605,34 @@ Public Class QuaneTecFrontOfficeTests
         Assert.Equal(1250.0, entered)
     End Sub
 
+    ' An open-price item's line at price 0 (as a held order brings it back) is priced by its button
+    ' at 2, below the item's cost of 3: the line keeps the item's cost, not its number.
+    <Fact>
+    Public Sub OpenPriceBelowCostKeepsTheItemsCost()
+        db.Scalar("INSERT INTO SubCategories (Sub_Cat_ID, Sub_Cat_ADesc, Sub_Cat_EDesc, Cat_No, IsVisible, IsCombo, CompID, BranchID) VALUES (95, N'Cakes', N'Cakes', 1, 1, 0, 1, 1)")
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_SubCat_No, P_Cat_No, P_Unit_No, P_Tax, P_Price1, P_Cost, P_Current_Qnty, P_IsActive, P_IsVisible, CompID, BranchID) VALUES (N'9531', N'9531', N'Cake', N'Cake', 95, 1, 1, 1, 0, 3, 10, 1, 1, 1, 1)")
+        Dim cost As Double
+        Screens.OnSta(Sub()
+                          Using frm As New frmFrontOffice
+                              frm.dtCashier = UserData.SelectUserInformations_ByIDAndPassword(1, "1", 1, 1).Tables(0)
+                              frm.Show()
+                              CType(frm.groupItemPNL.Controls("95"), Button).PerformClick()
+                              Dim tap = Sub(price As String)
+                                            Screens.WhenOpen(Of frm_EnterPrice)(Sub(p)
+                                                                                    Screens.Find(Of TextBox)(p, "ok").Text = price
+                                                                                    Screens.Press(p, "done")
+                                                                                End Sub)
+                                            CType(frm.itemOfGroupPNL.Controls("btn9531"), Button).PerformClick()
+                                        End Sub
+                              tap("6")
+                              frm.dtsAllTable.Tables(0).Rows(0)("SalePrice") = 0
+                              tap("2")
+                              cost = CDbl(frm.dtsAllTable.Tables(0).Rows(0)("P_Cost"))
+                          End Using
+                      End Sub)
+        Assert.Equal(3.0, cost)
+    End Sub
+
     ' The close cash's drawer total, as the sales screen reads it before closing.
     Private Shared Function CashBox(ByVal frm As frmFrontOffice) As Double
         Return CDbl(GetType(frmFrontOffice).GetMethod("GetCashBox", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(frm, Nothing))

@@ -386,7 +386,7 @@ Partial Public Class frmFrontOffice
                             If dtsAllTable.Tables(0).Rows(rowindex)("SalePrice") < dtsAllTable.Tables(0).Rows(rowindex)("P_Cost") Then
                                 Dim dt As DataTable
                                 dt = POSBuissnes.Product.dtGetProductBarcodeByID22(dtsAllTable.Tables(0).Rows(rowindex)("P_ID"), CompID, LocalBranchNo)
-                                dtsAllTable.Tables(0).Rows(rowindex)("P_Cost") = dt.Rows(0)("P_ID")
+                                dtsAllTable.Tables(0).Rows(rowindex)("P_Cost") = dt.Rows(0)("P_Cost")
 
 
                             End If
