@@ -311,7 +311,9 @@ Partial Public Class frmFrontOffice
                         frmPayment.bCloseTheInvoiceAutomaticForTableReservation = bCloseTheInvoiceAutomaticForTableReservation
                         ' This needs at least one cashier row. An empty dtCashier throws here.
                         frmPayment.CashierID = dtCashier.Rows(0)("Users_ID")
+                        frmPayment.CardChargedBefore = dCardCharged
                         frmPayment.ShowDialog()
+                        dCardCharged = frmPayment.CardChargedBefore + If(frmPayment.DtMultiPayment Is Nothing, 0, Val(frmPayment.DtMultiPayment.Compute("Sum(PayValue)", "IsPaid = True").ToString))
                         AssigningDelivery(frmPayment)
 
                         AssigningBypass(frmPayment.Bypass)
@@ -403,9 +405,9 @@ Partial Public Class frmFrontOffice
 
                 If DtBluePaySetting IsNot Nothing Then
                     ' The card is charged before the invoice is saved, and only when pay settings
-                    ' exist and a card number was entered. A failed charge exits without saving or
-                    ' resetting.
-                    If DtBluePaySetting.Rows.Count AndAlso CCardNumber <> "" Then
+                    ' exist, a card number was entered and an earlier try of this sale did not
+                    ' charge it already. A failed charge exits without saving or resetting.
+                    If DtBluePaySetting.Rows.Count AndAlso CCardNumber <> "" AndAlso dCardCharged = 0 Then
                         payment.setCCInformation(CCardNumber, nExpirationCard, nCVV2)
                         payment.auth(oInvoice.iPaid_Value.ToString)
                         payment.process()
@@ -413,6 +415,7 @@ Partial Public Class frmFrontOffice
                             ShowMessage("Transaction false")
                             Exit Sub
                         End If
+                        dCardCharged = oInvoice.iPaid_Value
                     End If
                 End If
                 ' Reprinted invoices are never queued. Customers with a zero phone try the queue
@@ -453,7 +456,7 @@ Partial Public Class frmFrontOffice
                 Else
                     ShowMessage("InvoiceNoSaved")
                     ' On a failed save the grid is kept and the button is enabled again for
-                    ' another try.
+                    ' another try, which does not charge the card charged for it again.
                     bAllowCallingbtn_Total_Click = vbTrue
                     Exit Sub
                 End If

@@ -380,9 +380,10 @@ Partial Public Class frmFrontOffice
                 btn_Total.Text = dTotalPrice.ToString("0.00")
             End If
         Else
-            ' With an empty cart, the discount state and displayed totals are reset, and the cash
-            ' and discount actions are disabled.
+            ' With an empty cart, the discount state, the card amount charged and the displayed
+            ' totals are reset, and the cash and discount actions are disabled.
             dTotalPrice = 0
+            dCardCharged = 0
             btn_Services.BackColor = Color.White
 
             dDiscounPerc = 0

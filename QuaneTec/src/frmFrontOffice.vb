@@ -467,6 +467,11 @@ Partial Public Class frmFrontOffice
     Dim nExpirationCard, nCVV2 As String
     Dim CCardNumber As String
     Dim DtBluePaySetting As DataTable
+    ''' <summary>
+    ''' The card amount already charged for the sale in hand, so that TOTAL pressed again after a
+    ''' failed save does not charge it a second time. An empty cart sets it back to 0.
+    ''' </summary>
+    Dim dCardCharged As Double
     Dim payment As BluePay
     Dim oskProcess As Process
     Dim IsEBT As Boolean

@@ -13,6 +13,11 @@ Partial Public Class frmPayment2
     Private DateEnter As Date
     Public Shared IsExit As Boolean 'Indicate wheather window is exit or return back
     Public Shared AccountId As String
+    ''' <summary>
+    ''' The card amount that an earlier try of this sale charged already (set by the sales screen).
+    ''' ChargeCards takes the card payments out of it first and does not charge them again.
+    ''' </summary>
+    Public CardChargedBefore As Double
     Private Enum Deb_Crd_Payment
         Debit = 1
         Credit = 2
@@ -409,13 +414,15 @@ Partial Public Class frmPayment2
 
     ''' <summary>
     ''' With a card gateway account set (FillCardSetting), each card payment not yet paid is charged
-    ''' with the customer's card. A declined charge is shown and leaves the invoice open.
+    ''' with the customer's card, unless CardChargedBefore still covers it. A declined charge is
+    ''' shown and leaves the invoice open.
     ''' </summary>
     Private Function ChargeCards() As Boolean
         If String.IsNullOrEmpty(AccountId) Then Return True
         For Each row As DataRow In DtMultiPayment.Rows
             Dim nType As Integer = Val(row("PaymentType").ToString)
             If row("IsPaid") OrElse Not IsCardType(nType) Then Continue For
+            If CardChargedBefore >= row("PayValue") Then CardChargedBefore -= row("PayValue") : row("IsPaid") = True : Continue For
             Dim sExpiry As String = "", sCVV2 As String = ""
             Dim dtCard As DataTable = Customer.SelectCustByCard(If(CustomerCardNo, ""))
             If dtCard.Rows.Count > 0 Then
