@@ -251,4 +251,24 @@ Public Class QuaneTecProductsTests
         Assert.Equal(0, CInt(db.Scalar("SELECT COUNT(*) FROM Additional_Barcode WHERE additional_barcode = '7120002' AND BranchID = 2")))
         Assert.Equal(1, CInt(db.Scalar("SELECT COUNT(*) FROM Additional_Barcode WHERE additional_barcode = '7120002' AND BranchID = 1")))
     End Sub
+    ' The Toledo scale export writes an item whose name holds braces as it is, in code page 1250.
+    <Fact>
+    Public Sub ToledoScaleExportWritesTheNameAsItIsInCodePage1250()
+        Category(713, 7131, "Cheese713")
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_Cat_No, P_SubCat_No, P_Unit_No, P_Tax, P_Price1, P_Discount, IsScale, CompID, BranchID) VALUES ('9130001', '2130001', N'Sýr {soft}', N'Sýr {soft}', 713, 7131, 1, 1, 6, 0, 1, 1, 1)")
+        Dim items = Path.Combine(db.Folder, "toledo.txt")
+        db.Scalar("INSERT INTO ScaleSettings (ClassType, ScaleModel, ExportPath, RunPath, CompID, BranchID) VALUES (21, 3, N'" & items.Replace("/", "\") & "', N'/bin/true', 1, 1)")
+        Try
+            OnSta(Sub()
+                      Using card As New frm_Products
+                          card.Show()
+                          card.TabControlProducts.SelectedTab = card.TabP_ScaleItems
+                          card.btnExportScaleItems.PerformClick()
+                      End Using
+                  End Sub)
+            Assert.Contains("Sýr {soft}", File.ReadAllText(items, Text.Encoding.GetEncoding(1250)))
+        Finally
+            db.Scalar("DELETE FROM ScaleSettings WHERE ClassType = 21")
+        End Try
+    End Sub
 End Class

@@ -90,7 +90,7 @@ Partial Public Class frm_Products
                             Dim First As String = "PLU number,Item number,Description,Unit price,Fixed weight (kg),Quantity,Group number,Best before (days),Sell before (days),Extra text number,Serial number of label,Price type,Tare number"
                             Dim Second As String = "PLU Number , Item Name ,Item Barcode"
 
-                            Dim Writer As New IO.StreamWriter(TwoPaths + "\" + dtSub_Cat.Rows(i)("Sub_Cat_ADesc") + ".txt", False, System.Text.Encoding.Default)
+                            Dim Writer As New IO.StreamWriter(TwoPaths + "\" + dtSub_Cat.Rows(i)("Sub_Cat_ADesc") + ".txt", False, System.Text.Encoding.GetEncoding(1250))
 
                             ' The PLU number a is the item's 1-based position in the whole
                             ' dtScaleItem, not within the sub-category, so each sub-category file
@@ -152,7 +152,7 @@ Partial Public Class frm_Products
 
                             ' No encoding is given here, so the .csv and short file use
                             ' StreamWriter's default UTF-8, while the main .txt file was opened
-                            ' with Encoding.Default.
+                            ' with code page 1250.
                             Dim WriterShort As New IO.StreamWriter(TwoPaths + "\" + dtSub_Cat.Rows(i)("Sub_Cat_ADesc") + ".csv", False)
                             Dim WriterShort2 As New IO.StreamWriter(TwoPaths + "\" + dtSub_Cat.Rows(i)("Sub_Cat_ADesc") + ".txt" & "2_ShortData.txt", False)
 
@@ -160,7 +160,7 @@ Partial Public Class frm_Products
                                 Second &= vbNewLine & "******  You must add the following items  ******" & vbNewLine & ShowProduct
                             End If
 
-                            Writer.Write(First, (System.Text.Encoding.GetEncoding(1250)))
+                            Writer.Write(First)
                             WriterShort.Write(Second)
 
                             Writer.Close()
@@ -184,7 +184,7 @@ Partial Public Class frm_Products
                         Dim First As String = "PLU number,Item number,Description,Unit price,Fixed weight (kg),Quantity,Group number,Best before (days),Sell before (days),Extra text number,Serial number of label,Price type,Tare number"
                         Dim Second As String = "PLU Number , Item Name ,Item Barcode"
 
-                        Dim Writer As New IO.StreamWriter(filePath, False, System.Text.Encoding.Default)
+                        Dim Writer As New IO.StreamWriter(filePath, False, System.Text.Encoding.GetEncoding(1250))
 
                         For a As Integer = 1 To dtScaleItem.Rows.Count
 
@@ -232,7 +232,7 @@ Partial Public Class frm_Products
                             Second &= vbNewLine & "******  You must add the following items  ******" & vbNewLine & vShowProduct
                         End If
 
-                        Writer.Write(First, (System.Text.Encoding.GetEncoding(1250)))
+                        Writer.Write(First)
                         WriterShort.Write(Second)
 
 
@@ -264,7 +264,7 @@ Partial Public Class frm_Products
                     Dim dt As DataTable = Product.dtGetScaleItemTransfer(CompanyIncludeTax, SalePriceType, IIf(cmbScaleType.SelectedValue Is Nothing, 21, cmbScaleType.SelectedValue))
 
                     If dt.Rows.Count > 0 Then
-                        Dim WriterShort As New IO.StreamWriter(filePath, False, System.Text.Encoding.Default)
+                        Dim WriterShort As New IO.StreamWriter(filePath, False, System.Text.Encoding.GetEncoding(1250))
 
                         Dim text As String
                         For i As Integer = 0 To dt.Rows.Count - 1
@@ -318,7 +318,7 @@ Partial Public Class frm_Products
                             End If
                         Next
 
-                        WriterShort.Write(text, (System.Text.Encoding.GetEncoding(1250)))
+                        WriterShort.Write(text)
 
                         WriterShort.Close()
                         WriterShort.Dispose()
@@ -466,7 +466,7 @@ Partial Public Class frm_Products
 
                         ' TwoPaths is a file here: ExportPath itself, or the sub-category file
                         ' name built in the settings step.
-                        Dim Writer As New IO.StreamWriter(TwoPaths, False, System.Text.Encoding.Default)
+                        Dim Writer As New IO.StreamWriter(TwoPaths, False, System.Text.Encoding.GetEncoding(1250))
 
                         Dim First As String = ""
 
@@ -485,7 +485,7 @@ Partial Public Class frm_Products
 
                         Next
 
-                        Writer.Write(First, (System.Text.Encoding.GetEncoding(1250)))
+                        Writer.Write(First)
 
                         Writer.Close()
                         Writer.Dispose()
