@@ -202,4 +202,34 @@ Public Class QuaneTecReportButtonsTests
                           End Using
                       End Sub)
     End Sub
+    ' The by-date table's export writes each row's values as they are, the last exported one (the
+    ' item code) whole, in code page 1250.
+    <Fact>
+    Public Sub ByDateExportKeepsTheLastValueOfEachRow()
+        File.WriteAllText(Path.Combine(db.Folder, "CSS.txt"), POSDataAccess.SharedModule.Encrypt(POSDataAccess.SharedModule.ConStr(False)))
+        db.Scalar("INSERT INTO Test_SalesView (id, Outlet_ID, branch_id, trans_date, trans_time, receipt_number, item_code, Barcode, item_description, quantity, unit_price) " &
+                  "SELECT 8603, CompNote, BranchNote, N'" & Date.Today.ToString("yyyy.MM.dd") & "', N'10:00:00', 8603, N'8603', N'8603', N'Čaj {86}', 2, 1 FROM Branchs WHERE BranchNo = 1")
+        Dim saved = Path.Combine(db.Folder, "ByDate.csv")
+        Screens.OnSta(Sub()
+                          Using frm As New frm_salesreportmaker
+                              frm.Show()
+                              frm.TabControl1.SelectedTab = frm.TabP_SalesStatistics
+                              frm.TxtProducts.Text = "8603"
+                              frm.btn_search.PerformClick()
+                              frm.btn_SalesAccordingDate.PerformClick()
+                              ' The save dialog is given the file name and its Save button pressed.
+                              Dim dialog As Func(Of String, Object) = Function(n) GetType(FileDialog).GetField(n, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(frm.SaveFileDialog)
+                              Dim tm As New System.Windows.Forms.Timer With {.Interval = 100}
+                              AddHandler tm.Tick, Sub()
+                                                      If dialog("form") Is Nothing OrElse Not CType(dialog("form"), Form).Visible Then Return
+                                                      tm.Stop()
+                                                      CType(dialog("fileNameComboBox"), ComboBox).Text = saved
+                                                      CType(dialog("openSaveButton"), Button).PerformClick()
+                                                  End Sub
+                              tm.Start()
+                              frm.Btn_ExportByDate.PerformClick()
+                          End Using
+                      End Sub)
+        Assert.EndsWith(" , Čaj {86} , 8603 , 8603", File.ReadAllLines(Path.Combine(db.Folder, "ByDate2_ShortData.txt"), Text.Encoding.GetEncoding(1250))(1))
+    End Sub
 End Class

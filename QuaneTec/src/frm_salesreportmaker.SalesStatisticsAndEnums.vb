@@ -353,7 +353,6 @@ Partial Public Class frm_salesreportmaker
                     End If
 
                 Next
-                data = data.Substring(0, data.Length - 4)
 
 
                 data = data & vbCr & vbLf
@@ -375,9 +374,9 @@ Partial Public Class frm_salesreportmaker
 
                 ' The name is the text before the first ".csv" plus "2_ShortData.txt". For
                 ' example, "Mass.csv" becomes "Mass2_ShortData.txt".
-                Dim writer As New StreamWriter(Split(pathCsv2, ".csv")(0) & "2_ShortData.txt", False)
+                Dim writer As New StreamWriter(Split(pathCsv2, ".csv")(0) & "2_ShortData.txt", False, System.Text.Encoding.GetEncoding(1250))
 
-                writer.Write(data, System.Text.Encoding.GetEncoding(1250))
+                writer.Write(data)
                 writer.Close()
                 writer.Dispose()
             End If
