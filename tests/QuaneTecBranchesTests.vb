@@ -178,4 +178,32 @@ Public Class QuaneTecBranchesTests
                           End Using
                       End Sub)
     End Sub
+
+    ' The branches' update sets the grid and the progress bar from its worker through the screen's
+    ' thread, so with cross-thread calls checked it still brings the items and shows them sent.
+    <Fact>
+    Public Sub BranchUpdateReachesTheScreenThroughItsThread()
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_Price1, P_Cost, CompID, BranchID) VALUES (N'BR13', N'BR13', N'Olives', N'Olives', 3, 2, 1, 1)")
+        Dim status As String = Nothing
+        Control.CheckForIllegalCrossThreadCalls = True
+        Try
+            Screens.OnSta(Sub()
+                              Using frm As New frm_BranchesUpdate
+                                  frm.Show()
+                                  Dim branch = frm.GV_TransferVouchers.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("Col_BranchNo").Value) = "2")
+                                  branch.Cells("chkCol").Value = True
+                                  frm.Btn_Update.PerformClick()
+                                  Dim until = Date.Now.AddSeconds(30)
+                                  While frm.BackgroundWorker1.IsBusy AndAlso CStr(branch.Cells("Col_StatusType").Value) <> "loader_big_black" AndAlso Date.Now < until
+                                      Application.DoEvents()
+                                  End While
+                                  status = CStr(branch.Cells("Col_StatusType").Value)
+                              End Using
+                          End Sub)
+        Finally
+            Control.CheckForIllegalCrossThreadCalls = False
+        End Try
+        Assert.Equal("loader_big_black", status)
+        Assert.Equal("Olives", AtBranch("SELECT P_EDesc FROM Products WHERE P_ID = N'BR13'"))
+    End Sub
 End Class

@@ -5,6 +5,7 @@ Public Class frm_BranchesUpdate
     Dim StoreNo As Integer = 1
     Delegate Sub SetTextCallBack(Text As Integer)
     Delegate Sub SetVisableCallBack(Text As Boolean)
+    Delegate Sub SetCellCallBack(RowIndex As Integer, ColName As String, Value As Object)
     Public Sub New()
         ' This runs before InitializeComponent, so no control exists yet when it runs.
         ChangeLayoutLanguage()
@@ -118,14 +119,30 @@ Public Class frm_BranchesUpdate
             GV_TransferVouchers.Refresh()
         End If
     End Sub
+    Public Sub SetCell(ByVal RowIndex As Integer, ByVal ColName As String, ByVal Value As Object)
+        If GV_TransferVouchers.InvokeRequired Then
+            Dim CallBack As New SetCellCallBack(AddressOf SetCell)
+            Me.Invoke(CallBack, New Object() {RowIndex, ColName, Value})
+        Else
+            GV_TransferVouchers.Rows(RowIndex).Cells(ColName).Value = Value
+        End If
+    End Sub
+    Public Sub SetInvalidateRow(ByVal RowIndex As Integer)
+        If GV_TransferVouchers.InvokeRequired Then
+            Dim CallBack As New SetTextCallBack(AddressOf SetInvalidateRow)
+            Me.Invoke(CallBack, New Object() {RowIndex})
+        Else
+            GV_TransferVouchers.InvalidateRow(RowIndex)
+        End If
+    End Sub
     Private Sub TransBranchWithbackground()
-        ProgressBar1.Value = 0
+        SetText(0)
         Dim StatusId As Integer = 0
         ' The progress bar is hidden here and hidden again at the end. It is never shown during
         ' the run.
-        ProgressBar1.Visible = False
-        ' This runs on the BackgroundWorker thread. Only SetRefresh below goes through Invoke to
-        ' reach the UI thread.
+        SetVisable(False)
+        ' This runs on the BackgroundWorker thread. It sets the progress bar and the grid through
+        ' the Invoke helpers above, which reach the UI thread.
         For index = 0 To GV_TransferVouchers.Rows.Count - 1
 
             ' Rows that were never ticked hold Nothing in chkCol, which does not compare equal to
@@ -133,7 +150,7 @@ Public Class frm_BranchesUpdate
             If (GV_TransferVouchers.Rows(index).Cells("chkCol").Value = True) Then
                 ' The loader image marks the row being processed. SetRefresh repaints the grid
                 ' through the UI thread so the image shows before the long copy calls start.
-                GV_TransferVouchers.Rows(index).Cells("picCol").Value = My.Resources.loader_big_black
+                SetCell(index, "picCol", My.Resources.loader_big_black)
                 SetRefresh(True)
                 Dim CS As String = GV_TransferVouchers.Rows(index).Cells("CS").Value
                 ' The 45-second Connect Timeout in the CS string limits how long each SqlClient
@@ -143,24 +160,24 @@ Public Class frm_BranchesUpdate
                         ' The status cell is set to the in-progress message before the call, so a
                         ' long copy shows as running. On failure it is overwritten with the
                         ' no-transfer message.
-                        GV_TransferVouchers.Rows(index).Cells("Col_StatusType").Value = ChangeMessages("IsnowupdatedMultiStore")
-                        GV_TransferVouchers.InvalidateRow(index)
+                        SetCell(index, "Col_StatusType", ChangeMessages("IsnowupdatedMultiStore"))
+                        SetInvalidateRow(index)
                         ' The source database name is always read from the first grid row,
                         ' Rows(0), whatever branch is being processed. The branch number, instance
                         ' and target database come from the current row. Every data-kind step
                         ' below passes its arguments the same way.
                         Dim Count As Integer = UpdateBranchs.UpdateBranch_UpdateMultiStore(CompID, GV_TransferVouchers.Rows(index).Cells("Col_BranchNo").Value, GV_TransferVouchers.Rows(0).Cells("Col_DbName").Value, GV_TransferVouchers.Rows(index).Cells("Col_InstanceName").Value, GV_TransferVouchers.Rows(index).Cells("Col_DbName").Value)
                         If Count = 0 Then
-                            GV_TransferVouchers.Rows(index).Cells("Col_StatusType").Value = ChangeMessages("Notransferofalldata")
+                            SetCell(index, "Col_StatusType", ChangeMessages("Notransferofalldata"))
                             StatusId = 1
                             ' A zero count ends the whole loop, not just this branch. Data kinds
                             ' after this one are not sent to this branch, and branches further
                             ' down the grid are not visited at all.
                             Exit For
                         Else
-                            GV_TransferVouchers.Rows(index).Cells("Col_StatusType").Value = ChangeMessages("loader_big_black")
+                            SetCell(index, "Col_StatusType", ChangeMessages("loader_big_black"))
                             StatusId = 0
-                            GV_TransferVouchers.InvalidateRow(index)
+                            SetInvalidateRow(index)
                         End If
                     End If
 
@@ -169,96 +186,96 @@ Public Class frm_BranchesUpdate
                     ' customers, point cards, gift vouchers, users. Moving a block changes which
                     ' kinds are already copied when a later step returns zero and stops the run.
                     If CB_UpdateMainCat.Checked Then
-                        GV_TransferVouchers.Rows(index).Cells("Col_StatusType").Value = ChangeMessages("IsnowupdatedMultiStore")
-                        GV_TransferVouchers.InvalidateRow(index)
+                        SetCell(index, "Col_StatusType", ChangeMessages("IsnowupdatedMultiStore"))
+                        SetInvalidateRow(index)
                         Dim Count As Integer = UpdateBranchs.UpdateBranch_UpdateMainCategory(CompID, GV_TransferVouchers.Rows(index).Cells("Col_BranchNo").Value, GV_TransferVouchers.Rows(0).Cells("Col_DbName").Value, GV_TransferVouchers.Rows(index).Cells("Col_InstanceName").Value, GV_TransferVouchers.Rows(index).Cells("Col_DbName").Value)
                         If Count = 0 Then
-                            GV_TransferVouchers.Rows(index).Cells("Col_StatusType").Value = ChangeMessages("Notransferofalldata")
+                            SetCell(index, "Col_StatusType", ChangeMessages("Notransferofalldata"))
                             StatusId = 1
                             Exit For
                         Else
-                            GV_TransferVouchers.Rows(index).Cells("Col_StatusType").Value = ChangeMessages("loader_big_black")
+                            SetCell(index, "Col_StatusType", ChangeMessages("loader_big_black"))
                             StatusId = 0
-                            GV_TransferVouchers.InvalidateRow(index)
+                            SetInvalidateRow(index)
                         End If
                     End If
 
                     If CB_UpdateSubCat.Checked Then
-                        GV_TransferVouchers.Rows(index).Cells("Col_StatusType").Value = ChangeMessages("IsnowupdatedMultiStore")
-                        GV_TransferVouchers.InvalidateRow(index)
+                        SetCell(index, "Col_StatusType", ChangeMessages("IsnowupdatedMultiStore"))
+                        SetInvalidateRow(index)
                         Dim Count As Integer = UpdateBranchs.UpdateBranch_UpdateSubCategory(CompID, GV_TransferVouchers.Rows(index).Cells("Col_BranchNo").Value, GV_TransferVouchers.Rows(0).Cells("Col_DbName").Value, GV_TransferVouchers.Rows(index).Cells("Col_InstanceName").Value, GV_TransferVouchers.Rows(index).Cells("Col_DbName").Value)
                         If Count = 0 Then
-                            GV_TransferVouchers.Rows(index).Cells("Col_StatusType").Value = ChangeMessages("Notransferofalldata")
+                            SetCell(index, "Col_StatusType", ChangeMessages("Notransferofalldata"))
                             StatusId = 1
                             Exit For
                         Else
-                            GV_TransferVouchers.Rows(index).Cells("Col_StatusType").Value = ChangeMessages("loader_big_black")
+                            SetCell(index, "Col_StatusType", ChangeMessages("loader_big_black"))
                             StatusId = 0
-                            GV_TransferVouchers.InvalidateRow(index)
+                            SetInvalidateRow(index)
                         End If
                     End If
 
                     If CB_UpdateProducts.Checked Then
-                        GV_TransferVouchers.Rows(index).Cells("Col_StatusType").Value = ChangeMessages("IsnowupdatedMultiStore")
-                        GV_TransferVouchers.InvalidateRow(index)
+                        SetCell(index, "Col_StatusType", ChangeMessages("IsnowupdatedMultiStore"))
+                        SetInvalidateRow(index)
                         Dim Count As Integer = UpdateBranchs.UpdateBranch(CompID, GV_TransferVouchers.Rows(index).Cells("Col_BranchNo").Value, GV_TransferVouchers.Rows(0).Cells("Col_DbName").Value, GV_TransferVouchers.Rows(index).Cells("Col_InstanceName").Value, GV_TransferVouchers.Rows(index).Cells("Col_DbName").Value)
                         If Count = 0 Then
-                            GV_TransferVouchers.Rows(index).Cells("Col_StatusType").Value = ChangeMessages("Notransferofalldata")
+                            SetCell(index, "Col_StatusType", ChangeMessages("Notransferofalldata"))
                             StatusId = 1
                             Exit For
                         Else
-                            GV_TransferVouchers.Rows(index).Cells("Col_StatusType").Value = ChangeMessages("loader_big_black")
+                            SetCell(index, "Col_StatusType", ChangeMessages("loader_big_black"))
                             StatusId = 0
-                            GV_TransferVouchers.InvalidateRow(index)
+                            SetInvalidateRow(index)
                         End If
                     End If
                     If CB_UpdateAltratvItem.Checked Then
-                        GV_TransferVouchers.Rows(index).Cells("Col_StatusType").Value = ChangeMessages("IsnowupdatedMultiStore")
-                        GV_TransferVouchers.InvalidateRow(index)
+                        SetCell(index, "Col_StatusType", ChangeMessages("IsnowupdatedMultiStore"))
+                        SetInvalidateRow(index)
                         Dim Count As Integer = UpdateBranchs.UpdateBranch_UpdateAltratvItem(CompID, GV_TransferVouchers.Rows(index).Cells("Col_BranchNo").Value, GV_TransferVouchers.Rows(0).Cells("Col_DbName").Value, GV_TransferVouchers.Rows(index).Cells("Col_InstanceName").Value, GV_TransferVouchers.Rows(index).Cells("Col_DbName").Value)
                         If Count = 0 Then
-                            GV_TransferVouchers.Rows(index).Cells("Col_StatusType").Value = ChangeMessages("Notransferofalldata")
+                            SetCell(index, "Col_StatusType", ChangeMessages("Notransferofalldata"))
                             StatusId = 1
                             Exit For
                         Else
-                            GV_TransferVouchers.Rows(index).Cells("Col_StatusType").Value = ChangeMessages("loader_big_black")
+                            SetCell(index, "Col_StatusType", ChangeMessages("loader_big_black"))
                             StatusId = 0
-                            GV_TransferVouchers.InvalidateRow(index)
+                            SetInvalidateRow(index)
                         End If
                     End If
 
                     If CB_UpdateCreditCards.Checked Then
-                        GV_TransferVouchers.Rows(index).Cells("Col_StatusType").Value = ChangeMessages("IsnowupdatedMultiStore")
-                        GV_TransferVouchers.InvalidateRow(index)
+                        SetCell(index, "Col_StatusType", ChangeMessages("IsnowupdatedMultiStore"))
+                        SetInvalidateRow(index)
                         Dim Count As Integer = UpdateBranchs.UpdateBranch_UpdateSalesCards(CompID, GV_TransferVouchers.Rows(index).Cells("Col_BranchNo").Value, GV_TransferVouchers.Rows(0).Cells("Col_DbName").Value, GV_TransferVouchers.Rows(index).Cells("Col_InstanceName").Value, GV_TransferVouchers.Rows(index).Cells("Col_DbName").Value)
                         If Count = 0 Then
-                            GV_TransferVouchers.Rows(index).Cells("Col_StatusType").Value = ChangeMessages("Notransferofalldata")
+                            SetCell(index, "Col_StatusType", ChangeMessages("Notransferofalldata"))
                             StatusId = 1
                             Exit For
                         Else
-                            GV_TransferVouchers.Rows(index).Cells("Col_StatusType").Value = ChangeMessages("loader_big_black")
+                            SetCell(index, "Col_StatusType", ChangeMessages("loader_big_black"))
                             StatusId = 0
-                            GV_TransferVouchers.InvalidateRow(index)
+                            SetInvalidateRow(index)
                         End If
                     End If
                     If CB_UpdateFlavors.Checked Then
-                        GV_TransferVouchers.Rows(index).Cells("Col_StatusType").Value = ChangeMessages("IsnowupdatedMultiStore")
-                        GV_TransferVouchers.InvalidateRow(index)
+                        SetCell(index, "Col_StatusType", ChangeMessages("IsnowupdatedMultiStore"))
+                        SetInvalidateRow(index)
                         Dim Count As Integer = UpdateBranchs.UpdateBranch_UpdateFlavors(CompID, GV_TransferVouchers.Rows(index).Cells("Col_BranchNo").Value, GV_TransferVouchers.Rows(0).Cells("Col_DbName").Value, GV_TransferVouchers.Rows(index).Cells("Col_InstanceName").Value, GV_TransferVouchers.Rows(index).Cells("Col_DbName").Value)
                         If Count = 0 Then
-                            GV_TransferVouchers.Rows(index).Cells("Col_StatusType").Value = ChangeMessages("Notransferofalldata")
+                            SetCell(index, "Col_StatusType", ChangeMessages("Notransferofalldata"))
                             StatusId = 1
                             Exit For
                         Else
-                            GV_TransferVouchers.Rows(index).Cells("Col_StatusType").Value = ChangeMessages("loader_big_black")
+                            SetCell(index, "Col_StatusType", ChangeMessages("loader_big_black"))
                             StatusId = 0
-                            GV_TransferVouchers.InvalidateRow(index)
+                            SetInvalidateRow(index)
                         End If
                     End If
 
                     If CB_UpdateOffers.Checked Then
-                        GV_TransferVouchers.Rows(index).Cells("Col_StatusType").Value = ChangeMessages("IsnowupdatedMultiStore")
-                        GV_TransferVouchers.InvalidateRow(index)
+                        SetCell(index, "Col_StatusType", ChangeMessages("IsnowupdatedMultiStore"))
+                        SetInvalidateRow(index)
                         Dim Count As Integer = UpdateBranchs.UpdateBranch_UpdateOffer(CompID, GV_TransferVouchers.Rows(index).Cells("Col_BranchNo").Value, GV_TransferVouchers.Rows(0).Cells("Col_DbName").Value, GV_TransferVouchers.Rows(index).Cells("Col_InstanceName").Value, GV_TransferVouchers.Rows(index).Cells("Col_DbName").Value)
                         ' Offer details are copied only when the header step returns exactly 1.
                         ' Any other non-zero count is shown as success without copying details.
@@ -269,18 +286,18 @@ Public Class frm_BranchesUpdate
                         ' Count here holds the details result when details ran, otherwise the
                         ' header result. Only a zero from whichever ran last counts as failure.
                         If Count = 0 Then
-                            GV_TransferVouchers.Rows(index).Cells("Col_StatusType").Value = ChangeMessages("Notransferofalldata")
+                            SetCell(index, "Col_StatusType", ChangeMessages("Notransferofalldata"))
                             StatusId = 1
                             Exit For
                         Else
-                            GV_TransferVouchers.Rows(index).Cells("Col_StatusType").Value = ChangeMessages("loader_big_black")
+                            SetCell(index, "Col_StatusType", ChangeMessages("loader_big_black"))
                             StatusId = 0
-                            GV_TransferVouchers.InvalidateRow(index)
+                            SetInvalidateRow(index)
                         End If
                     End If
                     If CB_UpdateCustomer.Checked Then
-                        GV_TransferVouchers.Rows(index).Cells("Col_StatusType").Value = ChangeMessages("IsnowupdatedMultiStore")
-                        GV_TransferVouchers.InvalidateRow(index)
+                        SetCell(index, "Col_StatusType", ChangeMessages("IsnowupdatedMultiStore"))
+                        SetInvalidateRow(index)
                         Dim Count As Integer = UpdateBranchs.UpdateBranch_UpdateCustomers(CompID, GV_TransferVouchers.Rows(index).Cells("Col_BranchNo").Value, GV_TransferVouchers.Rows(0).Cells("Col_DbName").Value, GV_TransferVouchers.Rows(index).Cells("Col_InstanceName").Value, GV_TransferVouchers.Rows(index).Cells("Col_DbName").Value)
                         ' As with offers, the second call runs only on a count of exactly 1. The
                         ' status then reflects the second call's result.
@@ -289,70 +306,70 @@ Public Class frm_BranchesUpdate
                         End If
 
                         If Count = 0 Then
-                            GV_TransferVouchers.Rows(index).Cells("Col_StatusType").Value = ChangeMessages("Notransferofalldata")
+                            SetCell(index, "Col_StatusType", ChangeMessages("Notransferofalldata"))
                             StatusId = 1
                             Exit For
                         Else
                             ' The customer, point card, gift voucher and users blocks do not call
-                            ' InvalidateRow after success. The new status text appears on the next
+                            ' SetInvalidateRow after success. The new status text appears on the next
                             ' repaint of the row.
-                            GV_TransferVouchers.Rows(index).Cells("Col_StatusType").Value = ChangeMessages("loader_big_black")
+                            SetCell(index, "Col_StatusType", ChangeMessages("loader_big_black"))
                             StatusId = 0
                         End If
                     End If
                     If CB_UpdatePointCard.Checked Then
-                        GV_TransferVouchers.Rows(index).Cells("Col_StatusType").Value = ChangeMessages("IsnowupdatedMultiStore")
-                        GV_TransferVouchers.InvalidateRow(index)
+                        SetCell(index, "Col_StatusType", ChangeMessages("IsnowupdatedMultiStore"))
+                        SetInvalidateRow(index)
                         Dim Count As Integer = UpdateBranchs.UpdateBranch_UpdateMultiStore(CompID, GV_TransferVouchers.Rows(index).Cells("Col_BranchNo").Value, GV_TransferVouchers.Rows(0).Cells("Col_DbName").Value, GV_TransferVouchers.Rows(index).Cells("Col_InstanceName").Value, GV_TransferVouchers.Rows(index).Cells("Col_DbName").Value)
                         If Count = 1 Then
                             Count = UpdateBranchs.UpdateBranch_UpdateMultiStore(CompID, GV_TransferVouchers.Rows(index).Cells("Col_BranchNo").Value, GV_TransferVouchers.Rows(0).Cells("Col_DbName").Value, GV_TransferVouchers.Rows(index).Cells("Col_InstanceName").Value, GV_TransferVouchers.Rows(index).Cells("Col_DbName").Value)
                         End If
 
                         If Count = 0 Then
-                            GV_TransferVouchers.Rows(index).Cells("Col_StatusType").Value = ChangeMessages("Notransferofalldata")
+                            SetCell(index, "Col_StatusType", ChangeMessages("Notransferofalldata"))
                             StatusId = 1
                             Exit For
                         Else
-                            GV_TransferVouchers.Rows(index).Cells("Col_StatusType").Value = ChangeMessages("loader_big_black")
+                            SetCell(index, "Col_StatusType", ChangeMessages("loader_big_black"))
                             StatusId = 0
                         End If
                     End If
                     If CB_UpdateGiftVoucher.Checked Then
-                        GV_TransferVouchers.Rows(index).Cells("Col_StatusType").Value = ChangeMessages("IsnowupdatedMultiStore")
-                        GV_TransferVouchers.InvalidateRow(index)
+                        SetCell(index, "Col_StatusType", ChangeMessages("IsnowupdatedMultiStore"))
+                        SetInvalidateRow(index)
                         Dim Count As Integer = UpdateBranchs.UpdateBranch_UpdateMultiStore(CompID, GV_TransferVouchers.Rows(index).Cells("Col_BranchNo").Value, GV_TransferVouchers.Rows(0).Cells("Col_DbName").Value, GV_TransferVouchers.Rows(index).Cells("Col_InstanceName").Value, GV_TransferVouchers.Rows(index).Cells("Col_DbName").Value)
 
                         If Count = 0 Then
-                            GV_TransferVouchers.Rows(index).Cells("Col_StatusType").Value = ChangeMessages("Notransferofalldata")
+                            SetCell(index, "Col_StatusType", ChangeMessages("Notransferofalldata"))
                             StatusId = 1
                             Exit For
                         Else
-                            GV_TransferVouchers.Rows(index).Cells("Col_StatusType").Value = ChangeMessages("loader_big_black")
+                            SetCell(index, "Col_StatusType", ChangeMessages("loader_big_black"))
                             StatusId = 0
                         End If
                     End If
                     If CB_UpdateUsers.Checked Then
-                        GV_TransferVouchers.Rows(index).Cells("Col_StatusType").Value = ChangeMessages("IsnowupdatedMultiStore")
-                        GV_TransferVouchers.InvalidateRow(index)
+                        SetCell(index, "Col_StatusType", ChangeMessages("IsnowupdatedMultiStore"))
+                        SetInvalidateRow(index)
                         Dim Count As Integer = UpdateBranchs.UpdateBranch_UpdateMultiStore(CompID, GV_TransferVouchers.Rows(index).Cells("Col_BranchNo").Value, GV_TransferVouchers.Rows(0).Cells("Col_DbName").Value, GV_TransferVouchers.Rows(index).Cells("Col_InstanceName").Value, GV_TransferVouchers.Rows(index).Cells("Col_DbName").Value)
                         If Count = 1 Then
                             Count = UpdateBranchs.UpdateBranch_UpdateMultiStore(CompID, GV_TransferVouchers.Rows(index).Cells("Col_BranchNo").Value, GV_TransferVouchers.Rows(0).Cells("Col_DbName").Value, GV_TransferVouchers.Rows(index).Cells("Col_InstanceName").Value, GV_TransferVouchers.Rows(index).Cells("Col_DbName").Value)
                         End If
 
                         If Count = 0 Then
-                            GV_TransferVouchers.Rows(index).Cells("Col_StatusType").Value = ChangeMessages("Notransferofalldata")
+                            SetCell(index, "Col_StatusType", ChangeMessages("Notransferofalldata"))
                             StatusId = 1
                             Exit For
                         Else
-                            GV_TransferVouchers.Rows(index).Cells("Col_StatusType").Value = ChangeMessages("loader_big_black")
+                            SetCell(index, "Col_StatusType", ChangeMessages("loader_big_black"))
                             StatusId = 0
                         End If
                     End If
                 Else
 
-                    GV_TransferVouchers.Rows(index).Cells("picCol").Value = My.Resources.Errors
-                    GV_TransferVouchers.Rows(index).Cells("Col_StatusType").Value = ChangeMessages("Nocontactwiththebranch")
-                    GV_TransferVouchers.InvalidateRow(index)
+                    SetCell(index, "picCol", My.Resources.Errors)
+                    SetCell(index, "Col_StatusType", ChangeMessages("Nocontactwiththebranch"))
+                    SetInvalidateRow(index)
                     ' An unreachable branch is marked with the error image and skipped, and the
                     ' loop moves on. This differs from a zero count, which stops the whole run.
                     Continue For
@@ -360,8 +377,8 @@ Public Class frm_BranchesUpdate
             End If
 
         Next
-        ProgressBar1.Value = 0
-        ProgressBar1.Visible = False
+        SetText(0)
+        SetVisable(False)
     End Sub
     ''' <summary>
     ''' Writing chkCol values raises CellValueChanged for each row, which already updates
