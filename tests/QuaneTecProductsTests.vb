@@ -271,4 +271,28 @@ Public Class QuaneTecProductsTests
             db.Scalar("DELETE FROM ScaleSettings WHERE ClassType = 21")
         End Try
     End Sub
+    ' Saving a picked item image gives back the name it is saved under in the items folder, which
+    ' the logo button puts in the name box and shows.
+    <Fact>
+    Public Sub SavingAnItemImageGivesTheNameItIsSavedUnder()
+        Dim picked = Path.Combine(db.Folder, "logo.png")
+        Using bmp As New Drawing.Bitmap(4, 4)
+            bmp.Save(picked)
+        End Using
+        Dim images = GetType(frm_Products).Assembly.GetType("QuaneTec.gModule")
+        images.GetField("ItemImage").SetValue(Nothing, CShort(1))
+        images.GetField("ViewImage").SetValue(Nothing, CShort(0))
+        Dim name As Object = Nothing
+        OnSta(Sub()
+                  Using card As New frm_Products
+                      card.Show()
+                      card.Btn_SelectLogo.Tag = picked
+                      card.txtLogoPath.Text = "7140001.png"
+                      name = GetType(frm_Products).GetMethod("SavingImage", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(card, New Object() {picked, CShort(1)})
+                  End Using
+              End Sub)
+        images.GetField("ItemImage").SetValue(Nothing, CShort(0))
+        Assert.Equal("7140001.png", name)
+        Assert.True(File.Exists(Path.Combine(db.Folder, "..", "Images", "Products", "items", "7140001.png")))
+    End Sub
 End Class

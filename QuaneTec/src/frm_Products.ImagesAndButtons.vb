@@ -92,13 +92,14 @@ Partial Public Class frm_Products
             Try
                 ' The new image name is loaded into the preview. A failed load leaves the preview
                 ' as it is.
-                Me.imgItem.Image = Image.FromFile(mypath.FullName & "\Images\" & Imgname)
+                Me.imgItem.Image = Image.FromFile(mypath.FullName & "\Images\Products\items\" & Imgname)
             Catch ex As Exception
             End Try
         End If
     End Sub
     Private Function SavingImage(SourcePath As String, imgType As Short) As String
         ' If the source file does not exist, the function returns Nothing and nothing is written.
+        ' Otherwise it returns the item image's name in Images\Products\items, txtLogoPath.Text.
         If Not File.Exists(SourcePath) Then Exit Function
         Dim Picture As System.Drawing.Image
         Dim rand As Random = New Random
@@ -237,6 +238,7 @@ Partial Public Class frm_Products
             End If
         End If
 
+        Return txtLogoPath.Text
     End Function
     Private Sub ReadImage(ByVal txtImageName As TextBox, ByVal imgbSelectedImage As PictureBox)
         Dim imgName As String = filterBarcode(txtP_Barcode)
