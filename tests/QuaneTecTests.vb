@@ -118,6 +118,30 @@ Public Class QuaneTecTests
         Assert.EndsWith("Spices", lines(1))
     End Sub
 
+    ' The all-stores button of the item search puts a column per store in the grid, headed by the
+    ' store's English name in the English interface, with the item's quantity in that store.
+    <Fact>
+    Public Sub ItemSearchAllStoresShowsEachStoresQuantityUnderItsName()
+        db.Scalar("INSERT INTO Stores (Store_ID, Store_AName, Store_EName, SalesStore, BranchNo, CompID, BranchID) VALUES (22, N'مخزن22', N'Store22', 0, 1, 1, 1)")
+        db.Scalar("INSERT INTO MainCategories (Cat_ID, Cat_ADesc, Cat_EDesc, CompID, BranchID) VALUES (221, N'Pepper', N'Pepper', 1, 1)")
+        db.Scalar("INSERT INTO SubCategories (Sub_Cat_ID, Sub_Cat_ADesc, Sub_Cat_EDesc, Cat_No, CompID, BranchID) VALUES (222, N'Ground', N'Ground', 221, 1, 1)")
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_SubCat_No, P_Cat_No, P_Unit_No, P_Tax, P_Price1, P_Cost, P_Current_Qnty, P_IsActive, CompID, BranchID) VALUES (N'2201', N'2201', N'Pepper', N'Pepper', 222, 221, 1, 1, 9, 4, 3, 1, 1, 1)")
+        db.Scalar("INSERT INTO MultiStoreQuantity (ProductNo, StoreNo, P_Current_Qnty, CompID, BranchID) VALUES (N'2201', 22, 7, 1, 1)")
+        File.WriteAllText(Path.Combine(db.Folder, "pos.txt"), "1")
+        Var.ShowProduct = True
+        Dim header As String = Nothing, qty As Object = Nothing
+        Screens.OnSta(Sub()
+                          Using search As New frm_SearchAboutItemByPartOfName("", False, 1)
+                              search.Show()
+                              search.Btn_AllStoresQty.PerformClick()
+                              header = search.GV_ItemInformationByName.Columns("مخزن22").HeaderText
+                              qty = search.GV_ItemInformationByName.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("Col_Barcode").Value) = "2201").Cells("مخزن22").Value
+                          End Using
+                      End Sub)
+        Assert.Equal("Store22", header)
+        Assert.Equal(7.0, CDbl(qty))
+    End Sub
+
     Private Shared Function AllControls(parent As Control) As IEnumerable(Of Control)
         Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(AllControls(c)))
     End Function

@@ -53,7 +53,7 @@ Public Class frm_SearchAboutItemByPartOfName
             Dim dt As DataTable = POSBuissnes.Rest.SelectAllStores(CInt(BranchID))
             If dt.Rows.Count > 0 Then
                 For n As Integer = 0 To dt.Rows.Count - 1
-                    If GV_ItemInformationByName.ColumnCount < 6 Then
+                    If Not GV_ItemInformationByName.Columns.Contains(dt.Rows(n)("Store_AName").ToString) Then
                         If InterfaceLanguage = InterfaceArabic Then
                             ' In both languages the column name and DataPropertyName are the
                             ' Arabic store name; only the header text changes. The search result
@@ -301,7 +301,7 @@ Public Class frm_SearchAboutItemByPartOfName
         Dim dt As DataTable = POSBuissnes.Rest.SelectAllStores(CInt(BranchID))
         If dt.Rows.Count > 0 Then
             For n As Integer = 0 To dt.Rows.Count - 1
-                If GV_ItemInformationByName.ColumnCount < 6 Then
+                If Not GV_ItemInformationByName.Columns.Contains(dt.Rows(n)("Store_AName").ToString) Then
                     If InterfaceLanguage = InterfaceArabic Then
                         GV_ItemInformationByName.Columns.Add(dt.Rows(n)("Store_AName").ToString, dt.Rows(n)("Store_AName").ToString)
                         GV_ItemInformationByName.Columns(dt.Rows(n)("Store_AName").ToString).DataPropertyName = dt.Rows(n)("Store_AName").ToString
@@ -411,7 +411,7 @@ Public Class frm_SearchAboutItemByPartOfName
         Dim dt As DataTable = POSBuissnes.Rest.SelectAllStores(CInt(BranchID))
         If dt.Rows.Count > 0 Then
             For n As Integer = 0 To dt.Rows.Count - 1
-                If GV_ItemInformationByName.ColumnCount < 6 Then
+                If Not GV_ItemInformationByName.Columns.Contains(dt.Rows(n)("Store_AName").ToString) Then
                     If InterfaceLanguage = InterfaceArabic Then
                         GV_ItemInformationByName.Columns.Add(dt.Rows(n)("Store_AName").ToString, dt.Rows(n)("Store_AName").ToString)
                         GV_ItemInformationByName.Columns(dt.Rows(n)("Store_AName").ToString).DataPropertyName = dt.Rows(n)("Store_AName").ToString
