@@ -37,10 +37,9 @@ Public Class frm_UserCashDawaer
             Try
                 Dim dtTempUserIn As DataTable = UserInOut.GetFirstUserIn(dtpStartDate.Value, 0).Tables(0)
                 If dtTempUserIn.Rows.Count > 0 Then
-                    ' Substring(11, 5) takes HH:mm from text laid out as "MM/dd/yyyy HH:mm:ss", so
-                    ' "MM/dd/yyyy 08:30:00" gives "08:30". Under any other date format the wrong
-                    ' characters are taken. Text shorter than 16 characters throws, and the empty
-                    ' Catch then leaves the start time unchanged.
+                    ' ActionTime comes back as text in style 120, "yyyy-MM-dd HH:mm:ss", whatever
+                    ' the culture, so Substring(11, 5) takes HH:mm: "2024-05-06 08:30:00" gives
+                    ' "08:30".
                     Me.mtbStartTime.Text = dtTempUserIn.Rows(0)("ActionTime").ToString.Substring(11, 5)
                 Else
                     Me.mtbStartTime.Text = StartTime
