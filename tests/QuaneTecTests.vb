@@ -130,14 +130,19 @@ Public Class QuaneTecTests
         File.WriteAllText(Path.Combine(db.Folder, "pos.txt"), "1")
         Var.ShowProduct = True
         Dim header As String = Nothing, qty As Object = Nothing
-        Screens.OnSta(Sub()
-                          Using search As New frm_SearchAboutItemByPartOfName("", False, 1)
-                              search.Show()
-                              search.Btn_AllStoresQty.PerformClick()
-                              header = search.GV_ItemInformationByName.Columns("مخزن22").HeaderText
-                              qty = search.GV_ItemInformationByName.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("Col_Barcode").Value) = "2201").Cells("مخزن22").Value
-                          End Using
-                      End Sub)
+        Try
+            Screens.OnSta(Sub()
+                              Using search As New frm_SearchAboutItemByPartOfName("", False, 1)
+                                  search.Show()
+                                  search.Btn_AllStoresQty.PerformClick()
+                                  header = search.GV_ItemInformationByName.Columns("مخزن22").HeaderText
+                                  qty = search.GV_ItemInformationByName.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("Col_Barcode").Value) = "2201").Cells("مخزن22").Value
+                              End Using
+                          End Sub)
+        Finally
+            ' The items transfer of another test posts every store that holds stock.
+            db.Scalar("DELETE FROM MultiStoreQuantity WHERE ProductNo = N'2201'")
+        End Try
         Assert.Equal("Store22", header)
         Assert.Equal(7.0, CDbl(qty))
     End Sub
