@@ -206,4 +206,22 @@ Public Class QuaneTecBranchesTests
         Assert.Equal("loader_big_black", status)
         Assert.Equal("Olives", AtBranch("SELECT P_EDesc FROM Products WHERE P_ID = N'BR13'"))
     End Sub
+    ' The branches' update with users ticked brings the head office's user to branch 2.
+    <Fact>
+    Public Sub BranchUpdateWithUsersBringsTheUsers()
+        db.Scalar("INSERT INTO Users (Users_ID, User_Login_Name, User_Full_Name, User_Pw, User_Group_No, User_Status, Language_ID, CompID, BranchID) VALUES (2842, N'sami', N'Sami', N'1', 2, 1, 1, 1, 1)")
+        Screens.OnSta(Sub()
+                          Using frm As New frm_BranchesUpdate
+                              frm.Show()
+                              frm.CB_UpdateUsers.Checked = True
+                              frm.GV_TransferVouchers.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("Col_BranchNo").Value) = "2").Cells("chkCol").Value = True
+                              frm.Btn_Update.PerformClick()
+                              Dim until = Date.Now.AddSeconds(60)
+                              While frm.BackgroundWorker1.IsBusy AndAlso Date.Now < until
+                                  Application.DoEvents()
+                              End While
+                          End Using
+                      End Sub)
+        Assert.Equal("Sami", AtBranch("SELECT User_Full_Name FROM Users WHERE Users_ID = 2842"))
+    End Sub
 End Class

@@ -127,11 +127,13 @@ Public Class QuaneTecReportButtonsTests
     End Sub
 
     ' The customer's credit invoice is on its credit report and the receipt of the day on its
-    ' deposit report; the items held in a store are posted as that store's purchase.
+    ' deposit report; the items held in each store are posted as that store's purchase.
     <Fact>
     Public Sub CreditAndDepositReportsAndItemsTransfer()
         db.Scalar("INSERT INTO Receipt_Vouchers (Receipt_Voucher_ID, Receipt_Voucher_Date, Receipt_Voucher_Val, Receipt_From, Receipt_Voucher_Type, Statment, CompID, BranchID) VALUES (8601, GETDATE(), 5, 86, 1, N'Paid86', 1, 1)")
         db.Scalar("INSERT INTO MultiStoreQuantity (ProductNo, StoreNo, P_Current_Qnty, P_Cost, CompID, BranchID) VALUES (8601, 1, 7, 1, 1, 1)")
+        db.Scalar("INSERT INTO Stores (Store_ID, Store_AName, Store_EName, SalesStore, BranchNo, CompID, BranchID) VALUES (8602, N'Back 8602', N'Back 8602', 0, 1, 1, 1)")
+        db.Scalar("INSERT INTO MultiStoreQuantity (ProductNo, StoreNo, P_Current_Qnty, P_Cost, CompID, BranchID) VALUES (8601, 8602, 3, 1, 1, 1)")
         Screens.OnSta(Sub()
                           Using credit As New frm_CreditCustomer
                               credit.Show()
@@ -148,7 +150,7 @@ Public Class QuaneTecReportButtonsTests
                               Assert.False(card.Btn_ItemsTrans.Visible)
                           End Using
                       End Sub)
-        Assert.Equal(7.0, CDbl(db.Scalar("SELECT SUM(Qty) FROM SlavePurchase WHERE Item_Barcode = N'8601'")))
+        Assert.Equal(10.0, CDbl(db.Scalar("SELECT SUM(Qty) FROM SlavePurchase WHERE Item_Barcode = N'8601'")))
     End Sub
 
     ' What the user adds on the definition screen T that a link opens.

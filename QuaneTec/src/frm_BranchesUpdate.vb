@@ -337,7 +337,7 @@ Public Class frm_BranchesUpdate
                     If CB_UpdateGiftVoucher.Checked Then
                         SetCell(index, "Col_StatusType", ChangeMessages("IsnowupdatedMultiStore"))
                         SetInvalidateRow(index)
-                        Dim Count As Integer = UpdateBranchs.UpdateBranch_UpdateMultiStore(CompID, GV_TransferVouchers.Rows(index).Cells("Col_BranchNo").Value, GV_TransferVouchers.Rows(0).Cells("Col_DbName").Value, GV_TransferVouchers.Rows(index).Cells("Col_InstanceName").Value, GV_TransferVouchers.Rows(index).Cells("Col_DbName").Value)
+                        Dim Count As Integer = UpdateBranchs.UpdateBranch_UpdateGiftVoucher(CompID, GV_TransferVouchers.Rows(index).Cells("Col_BranchNo").Value, GV_TransferVouchers.Rows(0).Cells("Col_DbName").Value, GV_TransferVouchers.Rows(index).Cells("Col_InstanceName").Value, GV_TransferVouchers.Rows(index).Cells("Col_DbName").Value)
 
                         If Count = 0 Then
                             SetCell(index, "Col_StatusType", ChangeMessages("Notransferofalldata"))
@@ -351,9 +351,9 @@ Public Class frm_BranchesUpdate
                     If CB_UpdateUsers.Checked Then
                         SetCell(index, "Col_StatusType", ChangeMessages("IsnowupdatedMultiStore"))
                         SetInvalidateRow(index)
-                        Dim Count As Integer = UpdateBranchs.UpdateBranch_UpdateMultiStore(CompID, GV_TransferVouchers.Rows(index).Cells("Col_BranchNo").Value, GV_TransferVouchers.Rows(0).Cells("Col_DbName").Value, GV_TransferVouchers.Rows(index).Cells("Col_InstanceName").Value, GV_TransferVouchers.Rows(index).Cells("Col_DbName").Value)
+                        Dim Count As Integer = UpdateBranchs.UpdateBranch_UpdateUsers(CompID, GV_TransferVouchers.Rows(index).Cells("Col_BranchNo").Value, GV_TransferVouchers.Rows(0).Cells("Col_DbName").Value, GV_TransferVouchers.Rows(index).Cells("Col_InstanceName").Value, GV_TransferVouchers.Rows(index).Cells("Col_DbName").Value)
                         If Count = 1 Then
-                            Count = UpdateBranchs.UpdateBranch_UpdateMultiStore(CompID, GV_TransferVouchers.Rows(index).Cells("Col_BranchNo").Value, GV_TransferVouchers.Rows(0).Cells("Col_DbName").Value, GV_TransferVouchers.Rows(index).Cells("Col_InstanceName").Value, GV_TransferVouchers.Rows(index).Cells("Col_DbName").Value)
+                            Count = UpdateBranchs.UpdateBranch_UpdateUserPremissions(CompID, GV_TransferVouchers.Rows(index).Cells("Col_BranchNo").Value, GV_TransferVouchers.Rows(0).Cells("Col_DbName").Value, GV_TransferVouchers.Rows(index).Cells("Col_InstanceName").Value, GV_TransferVouchers.Rows(index).Cells("Col_DbName").Value)
                         End If
 
                         If Count = 0 Then

@@ -125,6 +125,8 @@ Partial Public Class frm_Products
 
         dtStore = POSBuissnes.Product.GetStoreInMultQty()
         For i As Integer = 0 To dtStore.Rows.Count - 1
+            ' Each store's purchase holds that store's lines only.
+            DT.Rows.Clear()
             dtProd = POSBuissnes.Product.GetMultQtyByStore(dtStore.Rows(i)("StoreNo"), CompID, cmbBranches.SelectedValue)
             ' The branch is taken from the first product row's store, so every store returned must
             ' have at least one product row or Rows(0) throws.
