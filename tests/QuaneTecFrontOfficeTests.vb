@@ -609,20 +609,20 @@ Public Class QuaneTecFrontOfficeTests
     ' at 2, below the item's cost of 3: the line keeps the item's cost, not its number.
     <Fact>
     Public Sub OpenPriceBelowCostKeepsTheItemsCost()
-        db.Scalar("INSERT INTO SubCategories (Sub_Cat_ID, Sub_Cat_ADesc, Sub_Cat_EDesc, Cat_No, IsVisible, IsCombo, CompID, BranchID) VALUES (95, N'Cakes', N'Cakes', 1, 1, 0, 1, 1)")
-        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_SubCat_No, P_Cat_No, P_Unit_No, P_Tax, P_Price1, P_Cost, P_Current_Qnty, P_IsActive, P_IsVisible, CompID, BranchID) VALUES (N'9531', N'9531', N'Cake', N'Cake', 95, 1, 1, 1, 0, 3, 10, 1, 1, 1, 1)")
+        db.Scalar("INSERT INTO SubCategories (Sub_Cat_ID, Sub_Cat_ADesc, Sub_Cat_EDesc, Cat_No, IsVisible, IsCombo, CompID, BranchID) VALUES (977, N'Cakes', N'Cakes', 1, 1, 0, 1, 1)")
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_SubCat_No, P_Cat_No, P_Unit_No, P_Tax, P_Price1, P_Cost, P_Current_Qnty, P_IsActive, P_IsVisible, CompID, BranchID) VALUES (N'9577', N'9577', N'Cake', N'Cake', 977, 1, 1, 1, 0, 3, 10, 1, 1, 1, 1)")
         Dim cost As Double
         Screens.OnSta(Sub()
                           Using frm As New frmFrontOffice
                               frm.dtCashier = UserData.SelectUserInformations_ByIDAndPassword(1, "1", 1, 1).Tables(0)
                               frm.Show()
-                              CType(frm.groupItemPNL.Controls("95"), Button).PerformClick()
+                              CType(frm.groupItemPNL.Controls("977"), Button).PerformClick()
                               Dim tap = Sub(price As String)
                                             Screens.WhenOpen(Of frm_EnterPrice)(Sub(p)
                                                                                     Screens.Find(Of TextBox)(p, "ok").Text = price
                                                                                     Screens.Press(p, "done")
                                                                                 End Sub)
-                                            CType(frm.itemOfGroupPNL.Controls("btn9531"), Button).PerformClick()
+                                            CType(frm.itemOfGroupPNL.Controls("btn9577"), Button).PerformClick()
                                         End Sub
                               tap("6")
                               frm.dtsAllTable.Tables(0).Rows(0)("SalePrice") = 0
