@@ -143,4 +143,15 @@ Public Class BusinessClassesTests
         Dim day = New Date(2021, 3, 4).ToShortDateString
         Assert.Equal(15.0, CDbl(SalesReportMaker.Get_CashMulti(day, day, -1, -1, ":", ":", -1, -1, "15", -1).Rows(0)("SumCashMulti")))
     End Sub
+
+    ' A rental instalment paid by a receipt voucher keeps its fraction.
+    <Fact>
+    Public Sub PaidRentalInstalmentKeepsItsFraction()
+        Dim day = New Date(2024, 7, 1)
+        Contract.InsertCustomerPayment(1, 4631, 33.25, day, 66.5, 0)
+        Contract.UpdateCustomerPayment(1, 33.25, 4631, day, 1)
+        Assert.Equal(33.25, CDbl(db.Scalar("SELECT P_value FROM RentalCustomer WHERE No = 4631")))
+        Customer.UpdateCustomerPayment(1, 33.75, 4631, day, 1, 1, 1)
+        Assert.Equal(33.75, CDbl(db.Scalar("SELECT P_value FROM RentalCustomer WHERE No = 4631")))
+    End Sub
 End Class

@@ -272,7 +272,7 @@ Public Class Contract
     ''' The order is ID, P_value, No, which differs from InsertCustomerPayment. P_statuse is only
     ''' accepted here, not at insert.
     ''' </summary>
-    Public Shared Function UpdateCustomerPayment(ByVal ID As Integer, ByVal P_value As Integer, ByVal No As Integer, ByVal P_Date As Date, ByVal P_statuse As Integer)
+    Public Shared Function UpdateCustomerPayment(ByVal ID As Integer, ByVal P_value As Double, ByVal No As Integer, ByVal P_Date As Date, ByVal P_statuse As Integer)
 
         Return CustomerData.UpdateCustomerPayment(ID, P_value, No, P_Date, P_statuse, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
 

@@ -443,10 +443,7 @@ Public Class Customer
     Public Shared Function InsertCustomerPayment(ByVal ID As Integer, ByVal No As Integer, ByVal P_value As Double, ByVal P_Date As Date, ByVal P_Total As Double, ByVal P_tyep As Integer)
         Return CustomerData.InsertCustomerPayment(ID, No, P_value, P_Date, P_Total, P_tyep)
     End Function
-    ''' <summary>
-    ''' P_value is declared Integer in this signature, while InsertCustomerPayment takes a Double.
-    ''' </summary>
-    Public Shared Function UpdateCustomerPayment(ByVal ID As Integer, ByVal P_value As Integer, ByVal No As Integer, ByVal P_Date As Date, ByVal P_statuse As Integer, ByVal CompID As Integer, ByVal BranchID As Integer)
+    Public Shared Function UpdateCustomerPayment(ByVal ID As Integer, ByVal P_value As Double, ByVal No As Integer, ByVal P_Date As Date, ByVal P_statuse As Integer, ByVal CompID As Integer, ByVal BranchID As Integer)
         Return CustomerData.UpdateCustomerPayment(ID, P_value, No, P_Date, P_statuse, CompID, BranchID)
     End Function
 

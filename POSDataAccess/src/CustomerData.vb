@@ -259,7 +259,7 @@ BranchIDCallCenter=@BranchIDCallCenter where Cust_ID=@CustID and CompID=@CompID 
 
     End Function
 
-    Public Shared Function UpdateCustomerPayment(ByVal ID As Integer, ByVal P_value As Integer, ByVal No As Integer,
+    Public Shared Function UpdateCustomerPayment(ByVal ID As Integer, ByVal P_value As Double, ByVal No As Integer,
                 ByVal P_Date As Date, ByVal P_statuse As Integer, ByVal CompID As Integer,
                                    ByVal BranchID As Integer)
 
