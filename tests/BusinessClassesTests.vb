@@ -154,4 +154,11 @@ Public Class BusinessClassesTests
         Customer.UpdateCustomerPayment(1, 33.75, 4631, day, 1, 1, 1)
         Assert.Equal(33.75, CDbl(db.Scalar("SELECT P_value FROM RentalCustomer WHERE No = 4631")))
     End Sub
+
+    <Fact>
+    Public Sub CustomerMadeWithoutACompanyNumberIsSaved()
+        Dim c As New Customer(4632, 1, "", "Walk-in", "", "0794632", "", "", "", "", "", "", "", 0, 1, 0, 1, False, 1, 1, 0, Date.Today, "", Date.Today, Date.Today, "", 0, 0, 1)
+        c.SaveCustomer()
+        Assert.Equal(1, CInt(db.Scalar("SELECT COUNT(*) FROM Customers WHERE Cust_ID = 4632")))
+    End Sub
 End Class
