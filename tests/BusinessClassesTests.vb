@@ -161,4 +161,10 @@ Public Class BusinessClassesTests
         c.SaveCustomer()
         Assert.Equal(1, CInt(db.Scalar("SELECT COUNT(*) FROM Customers WHERE Cust_ID = 4632")))
     End Sub
+
+    <Fact>
+    Public Sub WeighedIncomingVoucherLineKeepsItsQuantity()
+        Call New IncomingVoucher_Detail(0, 4633, 4633, 2.5, 4, 10, Date.Today).SaveIncomingVoucher_Detail()
+        Assert.Equal(2.5, CDbl(db.Scalar("SELECT Product_Qnty FROM IncomingVoucher_Detail WHERE IncomVouch_M_No = 4633")))
+    End Sub
 End Class

@@ -108,11 +108,8 @@ Public Class IncomingVoucher_Detail
     ''' <param name="Price"></param>
     ''' <param name="ExpDate"></param>
     ''' <remarks></remarks>
-    Public Sub New(ByVal DID As Integer, ByVal MID As Integer, ByVal No As Integer, ByVal Qty As Integer, ByVal Price As Double, ByVal TotalPrice As Double, ByVal ExpDate As Date)
+    Public Sub New(ByVal DID As Integer, ByVal MID As Integer, ByVal No As Integer, ByVal Qty As Double, ByVal Price As Double, ByVal TotalPrice As Double, ByVal ExpDate As Date)
 
-        ' Qty is declared Integer, so a fractional quantity is rounded before it reaches the
-        ' Double field. For example, 2.5 becomes 2 and 3.5 becomes 4. ModifyIncomingVoucher_Detail
-        ' takes a Double and keeps the fraction.
         _IncomVouchDID = DID
         _IncomVouchMNo = MID
         _ProductNo = No
