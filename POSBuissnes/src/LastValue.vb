@@ -29,7 +29,7 @@ Public Class LastValue
         End Get
     End Property
 
-    Public ReadOnly Property TaxVal() As Integer
+    Public ReadOnly Property TaxVal() As Double
         Get
             Return _TaxVal
         End Get
