@@ -167,4 +167,12 @@ Public Class BusinessClassesTests
         Call New IncomingVoucher_Detail(0, 4633, 4633, 2.5, 4, 10, Date.Today).SaveIncomingVoucher_Detail()
         Assert.Equal(2.5, CDbl(db.Scalar("SELECT Product_Qnty FROM IncomingVoucher_Detail WHERE IncomVouch_M_No = 4633")))
     End Sub
+
+    <Fact>
+    Public Sub ProformaKeepsAChequeNumberWithLetters()
+        Call New PreSalesInvoice With {.iCompany_No = 1, .iBranch_No = 1, .iCheque_No = "CH-04634"}.AddNew_SalveInv(New DataTable, 1, 1)
+        Dim saved = CInt(db.Scalar("SELECT COUNT(*) FROM PreMasterInvoice WHERE Cheque_No = N'CH-04634'"))
+        PreSalesInvoice.DeleteProformaMastaer()
+        Assert.Equal(1, saved)
+    End Sub
 End Class

@@ -23,9 +23,9 @@ Public Class PreSalesInvoice
     Private _iCapten_No As Integer
     Private _iDelivery_Status_No As Integer
     Private _iOrder_Type_No As Integer
-    Private _iTax_free_Card_No As String
-    Private _iGift_Card_No As String
-    Private _iCheque_No As String
+    Private _iTax_free_Card_No As String = "0"
+    Private _iGift_Card_No As String = "0"
+    Private _iCheque_No As String = "0"
     Private _iPaid_Value As Double
     Private _iSell_Price As Double
     Private _Payment_Value As Double
@@ -75,28 +75,28 @@ Public Class PreSalesInvoice
 
     End Property
 
-    Public Property iCheque_No() As Integer
+    Public Property iCheque_No() As String
         Get
             Return _iCheque_No
         End Get
-        Set(ByVal value As Integer)
+        Set(ByVal value As String)
             _iCheque_No = value
         End Set
     End Property
-    Public Property iGift_Card_No() As Integer
+    Public Property iGift_Card_No() As String
         Get
             Return _iGift_Card_No
         End Get
-        Set(ByVal value As Integer)
+        Set(ByVal value As String)
             _iGift_Card_No = value
         End Set
     End Property
 
-    Public Property iTax_free_Card_No() As Integer
+    Public Property iTax_free_Card_No() As String
         Get
             Return _iTax_free_Card_No
         End Get
-        Set(ByVal value As Integer)
+        Set(ByVal value As String)
             _iTax_free_Card_No = value
         End Set
     End Property
