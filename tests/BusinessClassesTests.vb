@@ -175,4 +175,12 @@ Public Class BusinessClassesTests
         PreSalesInvoice.DeleteProformaMastaer()
         Assert.Equal(1, saved)
     End Sub
+
+    ' The point's settings come back as the rows that were loaded.
+    <Fact>
+    Public Sub PointSettingsComeBackAsLoaded()
+        Dim first = programsettings.Get_AllSettingOfProgrameByPointNo(clsShared.Get_PointInfo(1).pointNo).Rows(0)
+        Dim loaded As Object = clsShared.Get_stSettingProgram(1)
+        Assert.Equal(CInt(first("ID")), CType(loaded, clsShared.stSettingProgram())(0).Id)
+    End Sub
 End Class

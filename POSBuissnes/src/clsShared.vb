@@ -167,7 +167,7 @@ Public Class clsShared
     End Function
 
 
-    Public Shared Function Get_stSettingProgram(BranchID) As stSettingProgram
+    Public Shared Function Get_stSettingProgram(BranchID) As stSettingProgram()
         Dim _stSettingProgram(300) As stSettingProgram
         Dim _dtSetting As New DataTable
         Dim _stCompanyInfo As New stCompanyInfo
@@ -190,7 +190,7 @@ Public Class clsShared
         End Try
 
 
-        Return _stSettingProgram(300)
+        Return _stSettingProgram
     End Function
     ''' <summary>
     ''' Uses only the first company row. Fields assigned before an exception keep their values, and
