@@ -66,8 +66,8 @@ Public Class ApiCustomer
                 If objectParsed.Name = "iTotalRecords" Then Continue For
                 If objectParsed.Name = "draw" Then Continue For
 
-                ' Any remaining property must hold an array. Otherwise JArray.Parse throws, the
-                ' Catch below handles it, and the function returns Nothing.
+                ' Any remaining property must hold an array. Otherwise JArray.Parse throws, and the
+                ' Catch below passes the error on to the caller.
                 Dim ItemsAray As JArray = JArray.Parse(objectParsed.Value.ToString)
                 For E As Int16 = 0 To ItemsAray.Count - 1 Step 1
                     For Each ItemObj In ItemsAray(E)
@@ -80,7 +80,7 @@ Public Class ApiCustomer
             If CustomerID <> "-1" Then
                 Dim ObjRows() As DataRow
                 ' Only the first match is copied. If nothing matches, ObjRows(0) throws and the
-                ' function returns Nothing.
+                ' caller gets that error.
                 ObjRows = AllData.Select("vendor_id=" & CustomerID)
 
                 CustData.Rows.Add()
@@ -97,6 +97,7 @@ Public Class ApiCustomer
 
             End If
         Catch ex As Exception
+            Throw
         End Try
     End Function
 
