@@ -8,6 +8,15 @@ End Class
 
 <Collection("WorkingFolder")>
 Public Class POSDataAccessTests
+    Implements IClassFixture(Of WizardDatabase)
+    Private ReadOnly fx As WizardDatabase
+
+    Public Sub New(fixture As WizardDatabase)
+        fx = fixture
+        Directory.SetCurrentDirectory(fx.Folder)
+        POSBuissnes.PrintCrystalReport.r_CompID = 1
+        POSBuissnes.PrintCrystalReport.r_BranchID = 1
+    End Sub
 
     ' Every data call takes its connection string from the first line of CS.txt in the working
     ' folder, which the program writes with its own Encrypt.
@@ -42,6 +51,15 @@ Public Class POSDataAccessTests
             Directory.SetCurrentDirectory(before)
             Directory.Delete(folder, True)
         End Try
+    End Sub
+
+    ' A branch's new database and server go to that company's branch alone (find 34).
+    <Fact>
+    Public Sub BranchDatabaseChangesInItsOwnCompanyOnly()
+        fx.Scalar("INSERT INTO Branchs (CompID, BranchNo, DBName, IPAdress) VALUES (3401, 34, N'Old', N'a'), (3402, 34, N'Other', N'b')")
+        Assert.True(BranchsData.UpdateBranchsDB("New", "srv", 3401, 34))
+        Assert.Equal("New", fx.Scalar("SELECT DBName FROM Branchs WHERE CompID = 3401"))
+        Assert.Equal("Other", fx.Scalar("SELECT DBName FROM Branchs WHERE CompID = 3402"))
     End Sub
 
 End Class

@@ -516,7 +516,7 @@ Public Class BranchsData
         ' The result is True on success and False on error, because 1 and 0 convert to Boolean. If
         ' the subquery finds no branch, it yields NULL, nothing is updated, and the result is
         ' still True.
-        DBOCommand.CommandText = "UPDATE Branchs SET DBName=@DBName, IPAdress=@ServerNm WHERE BranchNo = ( select top(1) BranchNo from Branchs where BranchNo=@BranchId and CompID=@CompID )"
+        DBOCommand.CommandText = "UPDATE Branchs SET DBName=@DBName, IPAdress=@ServerNm WHERE CompID=@CompID and BranchNo = ( select top(1) BranchNo from Branchs where BranchNo=@BranchId and CompID=@CompID )"
 
         DBOCommand.Parameters.AddWithValue("@DBName", DBName)
         DBOCommand.Parameters.AddWithValue("@ServerNm", ServerNm)
