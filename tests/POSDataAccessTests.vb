@@ -62,4 +62,13 @@ Public Class POSDataAccessTests
         Assert.Equal("Other", fx.Scalar("SELECT DBName FROM Branchs WHERE CompID = 3402"))
     End Sub
 
+    ' A rental instalment is kept under the login's company and branch, whose list then shows it (find 35).
+    <Fact>
+    Public Sub RentalInstalmentIsListedUnderTheLoginsCompany()
+        POSBuissnes.PrintCrystalReport.r_CompID = 35
+        POSBuissnes.Customer.InsertCustomerPayment(1, 3501, 60.5, Date.Today, 121, 0)
+        POSBuissnes.PrintCrystalReport.r_CompID = 1
+        Assert.Equal(1, POSBuissnes.Customer.SelectAll_RentCustomerPayment(3501, 35, 1).Tables(0).Rows.Count)
+    End Sub
+
 End Class

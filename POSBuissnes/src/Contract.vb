@@ -265,7 +265,7 @@ Public Class Contract
     ''' </summary>
     Public Shared Function InsertCustomerPayment(ByVal ID As Integer, ByVal No As Integer, ByVal P_value As Double, ByVal P_Date As Date, ByVal P_Total As Double, ByVal P_tyep As Integer)
 
-        Return CustomerData.InsertCustomerPayment(ID, No, P_value, P_Date, P_Total, P_tyep)
+        Return CustomerData.InsertCustomerPayment(ID, No, P_value, P_Date, P_Total, P_tyep, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
 
     End Function
     ''' <summary>

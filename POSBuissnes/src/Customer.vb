@@ -437,11 +437,11 @@ Public Class Customer
         Return CustomerData.DeleteCustomerPayment(No, CompID, BranchID)
     End Function
     ''' <summary>
-    ''' Unlike UpdateCustomerPayment, this takes no company or branch. P_value and P_Total are
-    ''' Double here.
+    ''' Unlike UpdateCustomerPayment, this takes no company or branch: the payment is kept under the
+    ''' login's (PrintCrystalReport.r_CompID/r_BranchID). P_value and P_Total are Double here.
     ''' </summary>
     Public Shared Function InsertCustomerPayment(ByVal ID As Integer, ByVal No As Integer, ByVal P_value As Double, ByVal P_Date As Date, ByVal P_Total As Double, ByVal P_tyep As Integer)
-        Return CustomerData.InsertCustomerPayment(ID, No, P_value, P_Date, P_Total, P_tyep)
+        Return CustomerData.InsertCustomerPayment(ID, No, P_value, P_Date, P_Total, P_tyep, PrintCrystalReport.r_CompID, PrintCrystalReport.r_BranchID)
     End Function
     Public Shared Function UpdateCustomerPayment(ByVal ID As Integer, ByVal P_value As Double, ByVal No As Integer, ByVal P_Date As Date, ByVal P_statuse As Integer, ByVal CompID As Integer, ByVal BranchID As Integer)
         Return CustomerData.UpdateCustomerPayment(ID, P_value, No, P_Date, P_statuse, CompID, BranchID)

@@ -226,7 +226,8 @@ BranchIDCallCenter=@BranchIDCallCenter where Cust_ID=@CustID and CompID=@CompID 
     End Function
 
     Public Shared Function InsertCustomerPayment(ByVal ID As Integer, ByVal No As Integer, ByVal P_value As Double,
-                ByVal P_Date As Date, ByVal P_Total As Double, ByVal P_type As Integer)
+                ByVal P_Date As Date, ByVal P_Total As Double, ByVal P_type As Integer, ByVal CompID As Integer,
+                                   ByVal BranchID As Integer)
 
         Dim MyConnection As New SqlConnection(SharedModule.ConStr)
 
@@ -234,7 +235,7 @@ BranchIDCallCenter=@BranchIDCallCenter where Cust_ID=@CustID and CompID=@CompID 
         Dim Command As New SqlCommand
         Command.Connection = MyConnection
         Command.CommandType = CommandType.Text
-        Command.CommandText = "insert into  RentalCustomer(ID,No,P_value,P_Date,P_Total,P_statuse,P_type)values(@ID,@No,@P_value,@P_Date,@P_Total,@P_statuse,@P_type)"
+        Command.CommandText = "insert into  RentalCustomer(ID,No,P_value,P_Date,P_Total,P_statuse,P_type,CompID,BranchID)values(@ID,@No,@P_value,@P_Date,@P_Total,@P_statuse,@P_type,@CompID,@BranchID)"
 
 
         Command.Parameters.AddWithValue("@ID", ID)
@@ -244,6 +245,8 @@ BranchIDCallCenter=@BranchIDCallCenter where Cust_ID=@CustID and CompID=@CompID 
         Command.Parameters.AddWithValue("@P_Total", P_Total)
         Command.Parameters.AddWithValue("@P_type", P_type)
         Command.Parameters.AddWithValue("@P_statuse", 0)
+        Command.Parameters.AddWithValue("@CompID", CompID)
+        Command.Parameters.AddWithValue("@BranchID", BranchID)
 
 
         Try
