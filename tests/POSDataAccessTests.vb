@@ -71,4 +71,17 @@ Public Class POSDataAccessTests
         Assert.Equal(1, POSBuissnes.Customer.SelectAll_RentCustomerPayment(3501, 35, 1).Tables(0).Rows.Count)
     End Sub
 
+    ' Each line of the invoice takes the quantity of its own row (find 36).
+    <Fact>
+    Public Sub SlaveInvoiceLinesTakeTheirOwnRowsQuantities()
+        fx.Scalar("INSERT INTO SlaveInv (Inv_No, IndexRow, Qty) VALUES (3611, 1, 1), (3611, 2, 1)")
+        Dim rows As New DataTable
+        For Each c In {"IndexRow", "Quantity", "DiscountV", "TaxV", "ServicesV", "SalePrice"} : rows.Columns.Add(c, GetType(Double)) : Next
+        rows.Rows.Add(1, 2, 0, 0, 0, 5)
+        rows.Rows.Add(2, 3, 0, 0, 0, 5)
+        Assert.Equal(1, New InvoiceDataAcces().UpdateSlaveInvoice(3611, rows))
+        Assert.Equal(2.0, CDbl(fx.Scalar("SELECT Qty FROM SlaveInv WHERE Inv_No = 3611 AND IndexRow = 1")))
+        Assert.Equal(3.0, CDbl(fx.Scalar("SELECT Qty FROM SlaveInv WHERE Inv_No = 3611 AND IndexRow = 2")))
+    End Sub
+
 End Class

@@ -427,26 +427,29 @@ Partial Public Class InvoiceDataAcces
 
 
     ''' <summary>
-    ''' Builds one UPDATE of SlaveInv per row of dtInformation, mapping DiscountV, TaxV and
-    ''' ServicesV to the *_Per columns. Returns 1, or 0 when the commit throws.
+    ''' Runs one UPDATE of SlaveInv per row of dtInformation, on the invoice's line of that row's
+    ''' IndexRow, mapping DiscountV, TaxV and ServicesV to the *_Per columns. Returns 1, or 0 when
+    ''' an update or the commit throws.
     ''' </summary>
     Public Function UpdateSlaveInvoice(ByVal Invoice_No As Integer, ByRef dtInformation As DataTable) As Integer
         Dim result As Integer = 1
         oSqlConnection.Open()
         tra = oSqlConnection.BeginTransaction()
-        For indx As Integer = 0 To dtInformation.Rows.Count - 1
-            oSqlCommand = New SqlCommand()
-            oSqlCommand.CommandText = "UPDATE SlaveInv SET  Qty = @Qty ,Discount_Per=@Discount_Per,Tax_Per =@Tax_Per,Service_Per = @Service_Per,Sell_Price = @Sell_Price  where Inv_No =@Invoice_No "
-            oSqlCommand.Connection = oSqlConnection
-            oSqlCommand.Parameters.AddWithValue("@Invoice_No", Invoice_No)
-            oSqlCommand.Parameters.AddWithValue("@Qty", dtInformation.Rows(indx).Item("Quantity"))
-            oSqlCommand.Parameters.AddWithValue("@Discount_Per", dtInformation.Rows(indx).Item("DiscountV"))
-            oSqlCommand.Parameters.AddWithValue("@Tax_Per", dtInformation.Rows(indx).Item("TaxV"))
-            oSqlCommand.Parameters.AddWithValue("@Service_Per", dtInformation.Rows(indx).Item("ServicesV"))
-            oSqlCommand.Parameters.AddWithValue("@Sell_Price", dtInformation.Rows(indx).Item("SalePrice"))
-            oSqlCommand.Transaction = tra
-        Next
         Try
+            For indx As Integer = 0 To dtInformation.Rows.Count - 1
+                oSqlCommand = New SqlCommand()
+                oSqlCommand.CommandText = "UPDATE SlaveInv SET  Qty = @Qty ,Discount_Per=@Discount_Per,Tax_Per =@Tax_Per,Service_Per = @Service_Per,Sell_Price = @Sell_Price  where Inv_No =@Invoice_No and IndexRow=@IndexRow "
+                oSqlCommand.Connection = oSqlConnection
+                oSqlCommand.Parameters.AddWithValue("@Invoice_No", Invoice_No)
+                oSqlCommand.Parameters.AddWithValue("@IndexRow", dtInformation.Rows(indx).Item("IndexRow"))
+                oSqlCommand.Parameters.AddWithValue("@Qty", dtInformation.Rows(indx).Item("Quantity"))
+                oSqlCommand.Parameters.AddWithValue("@Discount_Per", dtInformation.Rows(indx).Item("DiscountV"))
+                oSqlCommand.Parameters.AddWithValue("@Tax_Per", dtInformation.Rows(indx).Item("TaxV"))
+                oSqlCommand.Parameters.AddWithValue("@Service_Per", dtInformation.Rows(indx).Item("ServicesV"))
+                oSqlCommand.Parameters.AddWithValue("@Sell_Price", dtInformation.Rows(indx).Item("SalePrice"))
+                oSqlCommand.Transaction = tra
+                oSqlCommand.ExecuteNonQuery()
+            Next
             tra.Commit()
         Catch ex As Exception
             result = 0
