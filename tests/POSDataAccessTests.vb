@@ -84,4 +84,14 @@ Public Class POSDataAccessTests
         Assert.Equal(3.0, CDbl(fx.Scalar("SELECT Qty FROM SlaveInv WHERE Inv_No = 3611 AND IndexRow = 2")))
     End Sub
 
+    ' An edit rewrites its own branch's lines; another branch's invoice of that number keeps its line (find 37).
+    <Fact>
+    Public Sub EditedInvoiceLeavesAnotherBranchsLinesOfItsNumber()
+        fx.Scalar("INSERT INTO SlaveInv (Inv_No, Item_Barcode, CompID, BranchNo) VALUES (3711, N'3711', 1, 1), (3711, N'3712', 1, 2)")
+        Dim lines As New DataTable, before As New DataTable, edit As New POSBuissnes.Invoice With {.iCompany_No = 1, .iBranch_No = 1}
+        lines.Columns.Add("Barcode") : lines.Columns.Add("IsReplP1P2", GetType(Boolean)) : before.Columns.Add("Barcode") : before.Columns.Add("Qty", GetType(Double)) : before.Rows.Add("3711", 1)
+        Assert.Equal(1, edit.Update_SalveInv(3711, lines, 1, 0, "", 0, 1, "", "", "0", "0", "0", 0, "", 0, before, 1, 1, "0", False))
+        Assert.Equal("3712", fx.Scalar("SELECT Item_Barcode FROM SlaveInv WHERE Inv_No = 3711"))
+    End Sub
+
 End Class

@@ -142,9 +142,9 @@ Partial Public Class InvoiceDataAcces
             If Saved = 1 Then
 
 
-                ' The invoice lines are removed and written again from dtInformation instead of
-                ' being updated in place.
-                oSqlCommand.CommandText = "DELETE FROM SlaveInv WHERE Inv_No =@Invoice_No"
+                ' The invoice lines of this company and branch are removed and written again from
+                ' dtInformation instead of being updated in place.
+                oSqlCommand.CommandText = "DELETE FROM SlaveInv WHERE Inv_No =@Invoice_No and CompID=@CompID and BranchNo=@BranchID"
                 oSqlCommand.ExecuteNonQuery()
 
                 Dim P2 As String
