@@ -94,4 +94,18 @@ Public Class POSDataAccessTests
         Assert.Equal("3712", fx.Scalar("SELECT Item_Barcode FROM SlaveInv WHERE Inv_No = 3711"))
     End Sub
 
+    ' Each check-in gives its connection back, so a pool of one connection serves the next (find 47).
+    <Fact>
+    Public Sub CheckInsGiveTheirConnectionBack()
+        Dim folder = Directory.CreateDirectory(Path.Combine(fx.Folder, "pool")).FullName
+        File.WriteAllText(Path.Combine(folder, "CS.txt"), SharedModule.Encrypt(SharedModule.ConStr(False).Replace("Connect Timeout=45", "Connect Timeout=2;Max Pool Size=1")))
+        Try
+            Directory.SetCurrentDirectory(folder)
+            Assert.True(DailyWorkDataAcces.Check_In(4701, "Pool", Date.Now))
+            Assert.True(DailyWorkDataAcces.Check_In(4701, "Pool", Date.Now))
+        Finally
+            Directory.SetCurrentDirectory(fx.Folder)
+        End Try
+    End Sub
+
 End Class

@@ -27,6 +27,7 @@ Public Class DailyWorkDataAcces
             bool = True
 
         Catch
+        Finally
             cn.Close()
         End Try
         Return bool
@@ -49,6 +50,7 @@ Public Class DailyWorkDataAcces
             cn.Open()
             NumberOrg = cmd.ExecuteScalar
         Catch
+        Finally
             cn.Close()
         End Try
         Return NumberOrg
@@ -72,6 +74,7 @@ Public Class DailyWorkDataAcces
         cmd.ExecuteNonQuery()
         bool = True
         Catch
+        Finally
             cn.Close()
         End Try
         Return bool
@@ -137,6 +140,7 @@ Public Class DailyWorkDataAcces
             cn.Open()
             NumberOrg = cmd.ExecuteScalar
         Catch
+        Finally
             cn.Close()
         End Try
         Return NumberOrg
@@ -158,6 +162,7 @@ Public Class DailyWorkDataAcces
             cmd.ExecuteNonQuery()
             bool = True
         Catch
+        Finally
             cn.Close()
         End Try
         Return bool
@@ -183,6 +188,7 @@ Public Class DailyWorkDataAcces
             cmd.ExecuteNonQuery()
             bool = True
         Catch ex As Exception
+        Finally
             cn.Close()
         End Try
         Return bool
