@@ -42,12 +42,13 @@ Public Class POSBuissnesTests
     <Fact>
     Public Sub SaleIsSavedAndReadBackThroughInvoice()
         fx.InFolder(Sub()
-                        Dim inv As New Invoice With {.iCompany_No = 1, .iBranch_No = 1, .iCashier_No = 1}
+                        Dim inv As New Invoice With {.iCompany_No = 1, .iBranch_No = 1, .iCashier_No = 1, .iCheque_No = "004512345678"}
                         Dim saved = inv.AddNew_SalveInv(Lines({"1001", "Tea", 2, 5.5}, {"1002", "Cake", 1, 12}), 1, 0, "", 0, 1, "", "", "0", "0", "0", 0, "", 0, 1, 100000, 0, "", "", "",
                                                         False, "0", False, iPaymenttype:=1, OBranchNo:=1)
                         Assert.Equal(1, saved)
                         Dim master = Invoice.GetInvoiceMasterInformationByInvNO(inv.iInv_No, 1, 1)
                         Assert.Equal(1, master.Rows.Count)
+                        Assert.Equal("004512345678", master.Rows(0)("Cheque_No"))
                         Dim slave = Invoice.GetInvoiceSlaveInformationByInvNO(inv.iInv_No, 1, 1)
                         Assert.Equal({"1001", "1002"}, slave.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Item_Barcode"))).OrderBy(Function(s) s).ToArray())
                     End Sub)

@@ -30,9 +30,9 @@ Public Class Invoice
     Private _iCapten_No As Integer
     Private _iDelivery_Status_No As Integer
     Private _iOrder_Type_No As Integer
-    Private _iTax_free_Card_No As String
-    Private _iGift_Card_No As String
-    Private _iCheque_No As String
+    Private _iTax_free_Card_No As String = "0"
+    Private _iGift_Card_No As String = "0"
+    Private _iCheque_No As String = "0"
     Private _iPaid_Value As Double
     Private _iSell_Price As Double
     Private _Payment_Value As Double
@@ -89,31 +89,31 @@ Public Class Invoice
     End Property
 #End Region
 #Region "iCheque_No"
-    Public Property iCheque_No() As Integer
+    Public Property iCheque_No() As String
         Get
             Return _iCheque_No
         End Get
-        Set(ByVal Value As Integer)
+        Set(ByVal Value As String)
             _iCheque_No = Value
         End Set
     End Property
 #End Region
 #Region "iGift_Card_No"
-    Public Property iGift_Card_No() As Integer
+    Public Property iGift_Card_No() As String
         Get
             Return _iGift_Card_No
         End Get
-        Set(ByVal Value As Integer)
+        Set(ByVal Value As String)
             _iGift_Card_No = Value
         End Set
     End Property
 #End Region
 #Region "iTax_free_Card_No"
-    Public Property iTax_free_Card_No() As Integer
+    Public Property iTax_free_Card_No() As String
         Get
             Return _iTax_free_Card_No
         End Get
-        Set(ByVal Value As Integer)
+        Set(ByVal Value As String)
             _iTax_free_Card_No = Value
         End Set
     End Property

@@ -60,20 +60,20 @@ Partial Public Class InvoiceDataAcces
         End If
 
 
-        If Cheque_No <> -1 Then
+        If Cheque_No <> "-1" Then
             oSqlCommand.Parameters.AddWithValue("@Cheque_No", Cheque_No)
         Else
             oSqlCommand.Parameters.AddWithValue("@Cheque_No", DBNull.Value)
         End If
 
-        If Gift_Card_No <> -1 Then
+        If Gift_Card_No <> "-1" Then
             oSqlCommand.Parameters.AddWithValue("@Gift_Card_No", Gift_Card_No)
         Else
             oSqlCommand.Parameters.AddWithValue("@Gift_Card_No", DBNull.Value)
         End If
 
 
-        If Tax_free_Card_No <> -1 Then
+        If Tax_free_Card_No <> "-1" Then
             oSqlCommand.Parameters.AddWithValue("@Tax_free_Card_No", Tax_free_Card_No)
         Else
             oSqlCommand.Parameters.AddWithValue("@Tax_free_Card_No", DBNull.Value)
