@@ -234,4 +234,15 @@ Public Class QuaneTecReportButtonsTests
                       End Sub)
         Assert.EndsWith(" , Čaj {86} , 8603 , 8603", File.ReadAllLines(Path.Combine(db.Folder, "ByDate2_ShortData.txt"), Text.Encoding.GetEncoding(1250))(1))
     End Sub
+
+    ' Two credit invoices of one customer of equal value are both in the credit report's table.
+    <Fact>
+    Public Sub CreditReportKeepsTwoInvoicesOfEqualValue()
+        db.Scalar("INSERT INTO Customers (Cust_ID, Cust_Name, Cust_Grp_No, CompID, BranchID) VALUES (6421, N'Sami64', 1, 1, 1)")
+        For n = 6421 To 6422
+            db.Scalar("INSERT INTO MasterInvoice (Invoice_No, point_No, Company_No, Branch_No, Customer_No, payment_type_No, Paid_Value, Sell_Date, Sell_Time) VALUES (" & n & ", 1, 1, 1, 6421, 7, 5, '2020-01-01', '2020-01-01 10:00')")
+        Next
+        Dim dt As DataTable = POSDataAccess.ReceiptVoucherData.ReturnCreditInformationprint(6421, #1/1/2020#, #1/1/2020#, 1, 1)
+        Assert.Equal(10.0, dt.Rows.Cast(Of DataRow)().Sum(Function(r) CDbl(r("Paid"))), 3)
+    End Sub
 End Class

@@ -1051,7 +1051,7 @@ WHERE(MasterInvoice.payment_type_No = 7) And (Tbl_SlavePremium.Payback = 0)"
             INNER JOIN    
  MasterInvoice ON MasterReturnsProduct.ReferanceInvoiceNo = MasterInvoice.Invoice_No AND 
     MasterReturnsProduct.ReferanceInvoiceNo = MasterInvoice.Invoice_No
-   WHERE   MasterReturnsProduct.Company_No=@CompID and (MasterReturnsProduct.Branch_No = @BranchID or @BranchID =-1) and  (MasterReturnsProduct.CustomerNo = MasterInvoice_1.Customer_No) AND (MasterInvoice_1.Invoice_No = MasterInvoice.Invoice_No)), 0) AS Paid, 
+   WHERE   MasterReturnsProduct.Company_No=@CompID and (MasterReturnsProduct.Branch_No = @BranchID or @BranchID =-1) and  (MasterReturnsProduct.CustomerNo = MasterInvoice_1.Customer_No) AND (MasterInvoice_1.Invoice_No = MasterInvoice.Invoice_No)), 0) AS Paid, MasterInvoice_1.Invoice_No, MasterInvoice_1.Branch_No, 
    Customers_1.Cust_Name, Company_Informations_1.Comp_AName, Company_Informations_1.Comp_EName, Company_Informations_1.Comp_Address
    FROM         MasterInvoice AS MasterInvoice_1 
             INNER JOIN  
