@@ -190,4 +190,14 @@ Public Class QuaneTecReportsAccountsTests
                       End Sub)
         Assert.Equal(2101, CInt(db.Scalar("SELECT Suppliers FROM SettingAccount WHERE BranchNo = 1")))
     End Sub
+
+    ' Two branches' returns of one number count only their own lines: 4 and 6.
+    <Fact>
+    Public Sub ReturnsByDateCountEachBranchsOwnLines()
+        For b = 1 To 2
+            db.Scalar("INSERT INTO MasterReturnsProduct (Master_No, point_No, Company_No, Branch_No, CustomerNo, Return_Date, Return_Time) VALUES (6431, 1, 1, " & b & ", 6431, '2020-01-01', '2020-01-01 10:00')")
+            db.Scalar("INSERT INTO SlaveReturnsProduct (Slave_No, PosNo, BranchNo, Item_Barcode, Qty, Sell_Price) VALUES (6431, 1, " & b & ", N'3001', 1, " & 2 * b + 2 & ")")
+        Next
+        Assert.Equal(10.0, POSDataAccess.SalesReportMakerDataAcces.dtAllCostAndTotalValueOfReturnProductFoCustomersByDatetime(6431, "01/01/2020", "01/01/2020", ":", ":"), 3)
+    End Sub
 End Class
