@@ -245,4 +245,11 @@ Public Class QuaneTecReportButtonsTests
         Dim dt As DataTable = POSDataAccess.ReceiptVoucherData.ReturnCreditInformationprint(6421, #1/1/2020#, #1/1/2020#, 1, 1)
         Assert.Equal(10.0, dt.Rows.Cast(Of DataRow)().Sum(Function(r) CDbl(r("Paid"))), 3)
     End Sub
+
+    ' The lines by invoice number and point are the lines of that invoice.
+    <Fact>
+    Public Sub SlaveLinesByIdAreThoseOfTheInvoice()
+        Dim dt = POSDataAccess.SalesReportMakerDataAcces.dtGetSlaveInvInfoByID(False, 1, -1, 8602, 1)
+        Assert.Equal({8602}, dt.Rows.Cast(Of DataRow)().Select(Function(r) CInt(r("Invoice_No"))).Distinct())
+    End Sub
 End Class

@@ -544,8 +544,8 @@ Public Class SalesReportMaker
     Public Shared Function PaymentProcessing(PaymentProcess_ID As Integer) As DataTable
         Return SalesReportMakerDataAcces.PaymentProcessing(PaymentProcess_ID)
     End Function
-    Public Shared Function dtGetSlaveInvInfoByID(WithTax As Object, Salepricetype As Object, sConditionItemBarcode As Object) As DataTable
-        Return SalesReportMakerDataAcces.dtGetSlaveInvInfoByID(WithTax, Salepricetype, sConditionItemBarcode)
+    Public Shared Function dtGetSlaveInvInfoByID(WithTax As Object, Salepricetype As Object, sConditionItemBarcode As Object, Invoice_No As Object, point_No As Object) As DataTable
+        Return SalesReportMakerDataAcces.dtGetSlaveInvInfoByID(WithTax, Salepricetype, sConditionItemBarcode, Invoice_No, point_No)
     End Function
 
     Public Shared Function PrintCheck(Pymnt_Vouch_ID As Integer) As DataTable

@@ -122,7 +122,7 @@ Partial Public Class SalesReportMakerDataAcces
     ''' descriptions. WithTax False and Salepricetype 1 use the same tax-stripping totals, and only
     ''' the remaining branch has no tax step. Returns Nothing if the query fails.
     ''' </summary>
-    Shared Function dtGetSlaveInvInfoByID(WithTax, Salepricetype, sConditionItemBarcode) As DataTable
+    Shared Function dtGetSlaveInvInfoByID(WithTax, Salepricetype, sConditionItemBarcode, Invoice_No, point_No) As DataTable
 
         Dim connection As New SqlConnection(SharedModule.ConStr)
         Dim command As New SqlCommand
@@ -234,6 +234,8 @@ FROM   MasterInvoice INNER JOIN
             command.Parameters.AddWithValue("@Item_Barcode", sConditionItemBarcode)
         End If
 
+        command.Parameters.AddWithValue("@Invoice_No", Invoice_No)
+        command.Parameters.AddWithValue("@point_No", point_No)
         command.CommandText = strSql
         command.CommandTimeout = 6 * 60
 
