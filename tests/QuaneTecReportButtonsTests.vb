@@ -252,4 +252,15 @@ Public Class QuaneTecReportButtonsTests
         Dim dt = POSDataAccess.SalesReportMakerDataAcces.dtGetSlaveInvInfoByID(False, 1, -1, 8602, 1)
         Assert.Equal({8602}, dt.Rows.Cast(Of DataRow)().Select(Function(r) CInt(r("Invoice_No"))).Distinct())
     End Sub
+
+    ' With no dates and no invoice, the tax details keep to the company's and branch's lines.
+    <Fact>
+    Public Sub TaxDetailsWithoutDatesKeepToTheBranch()
+        db.Scalar("INSERT INTO Users (Users_ID, User_Full_Name, CompID, BranchID) VALUES (6451, N'Omar64', 1, 2)")
+        db.Scalar("INSERT INTO MasterInvoice (Invoice_No, point_No, Company_No, Branch_No, Customer_No, Cashier_No, payment_type_No, Paid_Value, Sell_Date, Sell_Time) VALUES (6451, 1, 1, 2, 86, 6451, 1, 2, '2020-01-01', '2020-01-01 10:00')")
+        db.Scalar("INSERT INTO SlaveInv (Inv_No, POSNo, BranchNo, CompID, Item_Barcode, Qty, Sell_Price) VALUES (6451, 1, 2, 1, N'8601', 1, 2)")
+        Dim dt = POSDataAccess.SalesReportMakerDataAcces.GetAllInformationAboutTax(1, 1, -1, "-1", "-1", ":", ":", 1, False)
+        Assert.Contains(8602, dt.Rows.Cast(Of DataRow)().Select(Function(r) CInt(r("Invoice_No"))))
+        Assert.DoesNotContain(6451, dt.Rows.Cast(Of DataRow)().Select(Function(r) CInt(r("Invoice_No"))))
+    End Sub
 End Class

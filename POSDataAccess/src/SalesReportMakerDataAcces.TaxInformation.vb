@@ -197,8 +197,6 @@ Partial Public Class SalesReportMakerDataAcces
             End Try
         End If
 
-        ' These two parameters are always added, but they are referenced only when a WHERE clause
-        ' is built below.
         Command.Parameters.AddWithValue("@CompID", CompID)
         Command.Parameters.AddWithValue("@BranchID", BranchID)
         ' A value whose text is 3 characters or shorter counts as no start date. Date and time are
@@ -239,13 +237,12 @@ Partial Public Class SalesReportMakerDataAcces
             Command.Parameters.AddWithValue("@Invoice_No", InvoiceID)
             Command.Parameters.AddWithValue("@point_No", point_No)
         End If
-        ' The company and branch filters and the ORDER BY are appended only together with a date
-        ' or invoice condition. With none of these, the query reads every company and branch,
-        ' unordered. All three SELECTs end in a JOIN, so appending WHERE directly is valid.
+        ' The company and branch filters and the ORDER BY are appended with or without a date or
+        ' invoice condition. All three SELECTs end in a JOIN, so appending WHERE directly is valid.
         If whereClause.Length > 3 Then
             Command.CommandText = SqlString + " WHERE MasterInvoice.Company_No=@CompID and MasterInvoice.Branch_No=@BranchID  and " & whereClause & " ORDER BY SlaveInv.IndexRow DESC"
         Else
-            Command.CommandText = SqlString
+            Command.CommandText = SqlString + " WHERE MasterInvoice.Company_No=@CompID and MasterInvoice.Branch_No=@BranchID ORDER BY SlaveInv.IndexRow DESC"
         End If
         Command.CommandTimeout = 360
         DataAdapter.SelectCommand = Command
