@@ -200,4 +200,15 @@ Public Class QuaneTecReportsAccountsTests
         Next
         Assert.Equal(10.0, POSDataAccess.SalesReportMakerDataAcces.dtAllCostAndTotalValueOfReturnProductFoCustomersByDatetime(6431, "01/01/2020", "01/01/2020", ":", ":"), 3)
     End Sub
+
+    ' The Z report's discounts are not read as none when their query fails (here, no connection).
+    <Fact>
+    Public Sub ZDiscountsQueryFailureReachesTheCaller()
+        Directory.SetCurrentDirectory(Directory.CreateDirectory(Path.Combine(db.Folder, "NoCS")).FullName)
+        Try
+            Assert.ThrowsAny(Of Exception)(Function() POSDataAccess.SalesReportMakerDataAcces.printZDiscountreport("01/01/2020", "01/01/2020", ":", ":", -1, 1, 1, 1))
+        Finally
+            Directory.SetCurrentDirectory(db.Folder)
+        End Try
+    End Sub
 End Class

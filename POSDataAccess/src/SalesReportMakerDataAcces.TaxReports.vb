@@ -280,13 +280,12 @@ WHERE (MasterInvoice.Sell_Time >= @StartDate) AND (MasterInvoice.Sell_Time <= @E
         SqlCommand.CommandText = SqlText
         SqlCommand.CommandTimeout = 360
         Dim dtb As New DataTable
-        ' Any query failure is caught and ignored, so the caller gets an empty table instead of an
-        ' exception.
+        ' Any query failure is passed on to the caller as an exception.
         Try
             SqlAdapter.SelectCommand = SqlCommand
             SqlAdapter.Fill(dtb)
         Catch ex As Exception
-
+            Throw
         End Try
 
         SqlCommand.Dispose()
