@@ -211,4 +211,10 @@ Public Class QuaneTecReportsAccountsTests
             Directory.SetCurrentDirectory(db.Folder)
         End Try
     End Sub
+
+    ' A branch's stock that can't be set (its server does not answer) is not taken as set.
+    <Fact>
+    Public Sub BranchStockUpdateFailureReachesTheCaller()
+        Assert.ThrowsAny(Of Exception)(Function() POSDataAccess.TrnBranch.UpdateProdect("3001", 5, "Data Source=127.0.0.1,1;User Id=sa;Password=pos;Connect Timeout=5;Initial Catalog=None;"))
+    End Sub
 End Class

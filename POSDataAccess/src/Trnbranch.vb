@@ -22,8 +22,8 @@ Public Class TrnBranch
 
     ''' <summary>
     ''' Sets the quantity to NewValues, replacing it, on every product row with this barcode. The
-    ''' passed connection string is used, not ConStr. Always returns an empty DataSet, including
-    ''' when an error is caught.
+    ''' passed connection string is used, not ConStr. Returns an empty DataSet; an error is passed
+    ''' on to the caller.
     ''' </summary>
     Public Shared Function UpdateProdect(ByVal Barcod As String, ByVal NewValues As Integer, ByVal Cs As String) As DataSet
         Dim Con As New SqlConnection(Cs)
@@ -41,7 +41,7 @@ Public Class TrnBranch
             Con.Open()
             Cmd.ExecuteNonQuery()
         Catch ex As Exception
-
+            Throw
         Finally
             Con.Close()
         End Try

@@ -67,7 +67,9 @@ Public Class Frm_TranBranch
             If CStr(GV_QtyStoreandInvoice.Rows(g1).Cells("Col_ItemCode").Value) <> String.Empty Then
                 ' CInt rounds a fractional remainder to the nearest even whole number, so 2.5
                 ' becomes 2 and 3.5 becomes 4.
-                BranchTry.UpdateProdect(CStr(GV_QtyStoreandInvoice.Rows(g1).Cells("Col_ItemCode").Value), CInt(GV_QtyStoreandInvoice.Rows(g1).Cells("Col_QtyRem").Value), Cs)
+                Try
+                    BranchTry.UpdateProdect(CStr(GV_QtyStoreandInvoice.Rows(g1).Cells("Col_ItemCode").Value), CInt(GV_QtyStoreandInvoice.Rows(g1).Cells("Col_QtyRem").Value), Cs)
+                Catch ex As Exception : MessageBox.Show(ex.Message) : Exit Sub : End Try
 
             End If
         Next
