@@ -171,6 +171,29 @@ Public Class ReportPrintingTests
         End Try
         Assert.Contains("Shish", File.ReadAllText(Directory.GetFiles(spool).Single()))
     End Sub
+
+    ' With the order split by printer, the auto-repair slip of each sub-category printer, the
+    ' second one too, takes the auto-repair layout (PrintTheLastInvoiceAutoRepair1111).
+    <Fact>
+    Public Sub SplitAutoRepairSlipsAllTakeTheAutoRepairLayout()
+        For Each g In {6431, 6432}
+            fx.Scalar("INSERT INTO SubCategories (Sub_Cat_ID, Sub_Cat_ADesc, Sub_Cat_EDesc, Sub_Cat_Printer, CompID, BranchID) VALUES (" & g & ", N'Bay', N'Bay', N'Bay" & g & "', 1, 1)")
+            fx.Scalar("INSERT INTO SlaveInv (Inv_No, POSNo, BranchNo, Item_Barcode, Unit_Price, Sell_Price, Qty, Ptoducts_Desc, Sub_Cat_ID, IndexRow, CompID) VALUES (64310, 1, 1, N'" & g & "', 1, 5, 1, N'Job " & g & "', " & g & ", 1, 1)")
+        Next
+        fx.Scalar("INSERT INTO MasterInvoice (Invoice_No, Sell_Date, Sell_Time, Cashier_No, point_No, Branch_No, Company_No, Customer_No, Order_Type_No, Paid_Value, payment_type_No, CompID, BranchID) VALUES (64310, CONVERT(Date, SYSDATETIME()), SYSDATETIME(), 1, 1, 1, 1, 1, 1, 10, 1, 1, 1)")
+        Dim split = GetType(PrintCrystalReport).Assembly.GetType("POSBuissnes.SharedModule").GetProperty("SplitCustomerOrder")
+        Dim was = split.GetValue(Nothing), spool = NewSpool()
+        split.SetValue(Nothing, True)
+        Try
+            fx.InFolder(Sub() PrintCrystalReport.PrintTheLastInvoiceAutoRepair1111(-1, 1, ""))
+        Finally
+            split.SetValue(Nothing, was)
+            fx.Scalar("DELETE FROM MasterInvoice WHERE Invoice_No = 64310")
+        End Try
+        Dim layouts = Directory.GetFiles(spool).Select(Function(f) File.ReadAllLines(f).First(Function(l) l.StartsWith("Layout: "))).ToList()
+        Assert.Equal(2, layouts.Count)
+        Assert.All(layouts, Sub(l) Assert.Contains("AutoRepair", l))
+    End Sub
 End Class
 
 <Collection("WorkingFolder")>

@@ -309,9 +309,9 @@ Partial Public Class PrintCrystalReport
                                     Dim crReportDocument As ReportDocument
                                     crReportDocument = New ReportDocument
                                     If PrintOrderWithTDSLanguage = 1 Then
-                                        crReportDocument.Load("Rpt\InvoiceCrystal.rpt", OpenReportMethod.OpenReportByDefault)
+                                        crReportDocument.Load("Rpt\AutoRepair\InvoiceCrystal.rpt", OpenReportMethod.OpenReportByDefault)
                                     Else
-                                        crReportDocument.Load("Rpt\InvoiceCrystalArabic.rpt", OpenReportMethod.OpenReportByDefault)
+                                        crReportDocument.Load("Rpt\AutoRepair\InvoiceCrystalArabic.rpt", OpenReportMethod.OpenReportByDefault)
                                     End If
                                     Try
                                         crReportDocument.VerifyDatabase()
