@@ -194,6 +194,24 @@ Public Class ReportPrintingTests
         Assert.Equal(2, layouts.Count)
         Assert.All(layouts, Sub(l) Assert.Contains("AutoRepair", l))
     End Sub
+
+    ' The kitchen ticket of the last order lists this till's lines only, not those of another
+    ' till's invoice with the same number (Get_ItemOfLastOrderByGroupNumber).
+    <Fact>
+    Public Sub LastOrderKitchenTicketHoldsOnlyThisTillsLines()
+        fx.Scalar("INSERT INTO SubCategories (Sub_Cat_ID, Sub_Cat_ADesc, Sub_Cat_EDesc, Sub_Cat_Printer, CompID, BranchID) VALUES (6439, N'Soup', N'Soup', N'K6439', 1, 1)")
+        For Each till In {1, 2}
+            fx.Scalar("INSERT INTO MasterInvoice (Invoice_No, Sell_Date, Sell_Time, Cashier_No, point_No, Branch_No, Company_No, Customer_No, Order_Type_No, Paid_Value, payment_type_No, CompID, BranchID) VALUES (64390, CONVERT(Date, SYSDATETIME()), SYSDATETIME(), 1, " & till & ", 1, 1, 1, 1, 5, 1, 1, 1)")
+            fx.Scalar("INSERT INTO SlaveInv (Inv_No, POSNo, BranchNo, Item_Barcode, Unit_Price, Sell_Price, Qty, Ptoducts_Desc, Sub_Cat_ID, IndexRow, CompID) VALUES (64390, " & till & ", 1, N'6439', 1, 5, 1, N'Soup of till " & till & "', 6439, 1, 1)")
+        Next
+        Dim lines As DataTable = Nothing
+        Try
+            fx.InFolder(Sub() lines = POSDataAccess.PrintCrystalReportDataAcces.Get_ItemOfLastOrderByGroupNumber("K6439", 1, 1))
+        Finally
+            fx.Scalar("DELETE FROM MasterInvoice WHERE Invoice_No = 64390")
+        End Try
+        Assert.Equal({"Soup of till 1"}, lines.Rows.Cast(Of DataRow)().Select(Function(r) r("Ptoducts_Desc").ToString()).Distinct().ToArray())
+    End Sub
 End Class
 
 <Collection("WorkingFolder")>

@@ -183,16 +183,20 @@ WHERE point_No = @POSNo and Company_No =@CompID and Branch_No =@BranchID "
             "            Users AS users_1 ON MasterInvoice.Delivery_Man_No = users_1.Users_ID INNER JOIN" &
             "            Users ON MasterInvoice.Cashier_No = Users.Users_ID INNER JOIN" &
             "            Customers ON MasterInvoice.Customer_No = Customers.Cust_ID INNER JOIN" &
-            "            SlaveInv ON MasterInvoice.Invoice_No = SlaveInv.Inv_No INNER JOIN" &
+            "            SlaveInv ON MasterInvoice.Invoice_No = SlaveInv.Inv_No AND MasterInvoice.point_No = SlaveInv.POSNo AND MasterInvoice.Branch_No = SlaveInv.BranchNo INNER JOIN" &
             "            PaymentsTypes ON MasterInvoice.payment_type_No = PaymentsTypes.Pymnt_Type_ID INNER JOIN" &
             "             Units ON SlaveInv.Unit_Price = Units.Unit_ID INNER JOIN" &
             "             Company_Informations ON MasterInvoice.Company_No = Company_Informations.Comp_ID INNER JOIN" &
             "             SubCategories ON SlaveInv.Sub_Cat_ID = SubCategories.Sub_Cat_ID" &
-            "            WHERE     (MasterInvoice.Invoice_No = @Invoice_No) AND (SubCategories.Sub_Cat_Printer LIKE @Sub_Cat_Printer) OR" &
-            "            (MasterInvoice.Invoice_No = @Invoice_No) AND (SubCategories.Secondary_Printer LIKE  @Sub_Cat_Printer)"
+            "            WHERE     MasterInvoice.point_No = @POSNo AND MasterInvoice.Company_No = @CompID AND MasterInvoice.Branch_No = @BranchID AND" &
+            "            ((MasterInvoice.Invoice_No = @Invoice_No) AND (SubCategories.Sub_Cat_Printer LIKE @Sub_Cat_Printer) OR" &
+            "            (MasterInvoice.Invoice_No = @Invoice_No) AND (SubCategories.Secondary_Printer LIKE  @Sub_Cat_Printer))"
 
         cmd.Parameters.AddWithValue("@Sub_Cat_Printer", SubCatPrinter)
         cmd.Parameters.AddWithValue("@Invoice_No", GetMaxInvoice(CompID, BranchID))
+        cmd.Parameters.AddWithValue("@POSNo", PosFromTxt(CompID, BranchID))
+        cmd.Parameters.AddWithValue("@CompID", CompID)
+        cmd.Parameters.AddWithValue("@BranchID", BranchID)
 
         Dim con As New SqlConnection(ConStr)
         cmd.Connection = con
