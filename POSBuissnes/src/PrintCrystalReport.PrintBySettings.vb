@@ -247,12 +247,12 @@ Partial Public Class PrintCrystalReport
             rowGroupsItemInformation("Sub_Cat_ADesc") = dtallGroupsItemInformation.Rows(I)("Sub_Cat_ADesc")
             rowGroupsItemInformation("Sub_Cat_EDesc") = dtallGroupsItemInformation.Rows(I)("Sub_Cat_EDesc")
 
-            rowGroupsItemInformation("NumberOfPrint") = dtallGroupsItemInformation.Rows(I)("NumberOfPrint")
+            rowGroupsItemInformation("Sub_Cat_Printer") = dtallGroupsItemInformation.Rows(I)("Sub_Cat_Printer")
             rowGroupsItemInformation("Secondary_Printer") = dtallGroupsItemInformation.Rows(I)("Secondary_Printer")
             ' One working table is reused for every group: add the row, rename it, add a copy,
             ' then clear it for the next group. Copy keeps the table name.
             dtGroupsItemInformation.Rows.Add(rowGroupsItemInformation)
-            dtGroupsItemInformation.TableName = "dt" + dtallGroupsItemInformation.Rows(I)("Sub_Cat_ID")
+            dtGroupsItemInformation.TableName = "dt" & dtallGroupsItemInformation.Rows(I)("Sub_Cat_ID")
             dsGroupssOfItems.Tables.Add(dtGroupsItemInformation.Copy())
             dtGroupsItemInformation.Rows.Clear()
         Next
