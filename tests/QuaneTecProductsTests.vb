@@ -295,4 +295,14 @@ Public Class QuaneTecProductsTests
         Assert.Equal("7140001.png", name)
         Assert.True(File.Exists(Path.Combine(db.Folder, "..", "Images", "Products", "items", "7140001.png")))
     End Sub
+    ' The Motex scale list of a company whose prices include tax names its name columns item_name
+    ' and item_name2, as the list without tax does.
+    <Fact>
+    Public Sub MotexScaleListWithTaxIncludedNamesItsItemColumns()
+        Category(644, 6440, "Dairy")
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_Cat_No, P_SubCat_No, P_Unit_No, P_Tax, P_Price1, P_Discount, IsScale, CompID, BranchID) VALUES ('9640401', '2164041', 'Labneh', 'Labneh', 644, 6440, 1, 1, 6, 0, 1, 1, 1)")
+        Dim items = Product.ExportToExcelMotex(True, 1, 21, 6440)
+        Assert.Equal("Labneh", items.Rows(0)("item_name"))
+        Assert.Equal("Labneh", items.Rows(0)("item_name2"))
+    End Sub
 End Class
