@@ -305,4 +305,13 @@ Public Class QuaneTecProductsTests
         Assert.Equal("Labneh", items.Rows(0)("item_name"))
         Assert.Equal("Labneh", items.Rows(0)("item_name2"))
     End Sub
+    ' Moving 1 of an item between two stores of the per-store table leaves the destination its own
+    ' last cost: store 6412 keeps 4 when the item comes from store 6411 at 2.
+    <Fact>
+    Public Sub StoreTransferKeepsTheDestinationsOwnLastCost()
+        db.Scalar("INSERT INTO MultiStoreQuantity (ProductNo, StoreNo, P_Current_Qnty, lastcost, P_Cost, CompID, BranchID) VALUES ('6410001', 6411, 5, 2, 10, 1, 1)")
+        db.Scalar("INSERT INTO MultiStoreQuantity (ProductNo, StoreNo, P_Current_Qnty, lastcost, P_Cost, CompID, BranchID) VALUES ('6410001', 6412, 3, 4, 12, 1, 1)")
+        Product.UpdateQtyAndCostProduct("6410001", "1", 6411, 6412, 1, 1)
+        Assert.Equal(4.0, CDbl(db.Scalar("SELECT lastcost FROM MultiStoreQuantity WHERE ProductNo = '6410001' AND StoreNo = 6412")))
+    End Sub
 End Class

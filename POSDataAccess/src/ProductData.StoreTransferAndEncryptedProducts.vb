@@ -117,7 +117,7 @@ Partial Public Class ProductData
             sqlComTo.Parameters.AddWithValue("@BranchID", BranchID)
         Else
             Try
-                Dim dt As DataTable = SelectMSProductInformations(BarCode, FromStoreNo, CompID, BranchID).Tables(0)
+                Dim dt As DataTable = SelectMSProductInformations(BarCode, ToStoreNo, CompID, BranchID).Tables(0)
                 If dt.Rows.Count > 0 Then
                     If Val(dt.Rows(0)("P_Current_Qnty").ToString) = Val(Qty) Then
                         lastcost = 0
