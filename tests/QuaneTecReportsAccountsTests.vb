@@ -212,6 +212,16 @@ Public Class QuaneTecReportsAccountsTests
         End Try
     End Sub
 
+    ' Two lines of one item on one invoice are two rows of the Z report's discounts, not one.
+    <Fact>
+    Public Sub ZDiscountsKeepTwoLinesOfOneItem()
+        db.Scalar("INSERT INTO MasterInvoice (Invoice_No, point_No, Company_No, Branch_No, Cashier_No, Sell_Date, Sell_Time) VALUES (6461, 1, 1, 1, 1, '2019-03-03', '2019-03-03 10:00')")
+        For i = 1 To 2
+            db.Scalar("INSERT INTO SlaveInv (Inv_No, POSNo, CompID, BranchNo, IndexRow, Item_Barcode, Qty, Sell_Price) VALUES (6461, 1, 1, 1, " & i & ", N'3001', 1, 5)")
+        Next
+        Assert.Equal(2, POSDataAccess.SalesReportMakerDataAcces.printZDiscountreport("03/03/2019", "03/03/2019", ":", ":", -1, 1, 1, 1).Rows.Count)
+    End Sub
+
     ' A branch's stock that can't be set (its server does not answer) is not taken as set.
     <Fact>
     Public Sub BranchStockUpdateFailureReachesTheCaller()

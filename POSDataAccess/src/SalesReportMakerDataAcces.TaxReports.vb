@@ -258,9 +258,9 @@ WHERE (MasterInvoice.Sell_Time >= @StartDate) AND (MasterInvoice.Sell_Time <= @E
             SqlCommand.Parameters.AddWithValue("@Capten_No", Capten_No)
         End If
         ' Every selected non-computed column must be listed here, or SQL Server rejects the query.
-        ' Add any new SELECT column to this list too. With no aggregates, this behaves like
-        ' DISTINCT: two identical lines on one invoice come back as a single row.
-        SqlText += " Group by Discount_Per,Service_Per,SlaveInv.Inv_No,SlaveInv.Sell_Price,SlaveInv.Tax_Per, Users.User_Full_Name, MasterInvoice.Sell_Date,MasterInvoice.point_No,MasterInvoice.Cashier_No,SlaveInv.OfferQty,SlaveInv.Qty,SlaveInv.OfferPrice,SlaveInv.Sell_Price,SlaveInv.Tax_Per,Company_Informations.Comp_AName, Company_Informations.Comp_ShortName, Company_Informations.Comp_Address, Company_Informations.Comp_Phone, Company_Informations.Tax_Number, Company_Informations.Tax_Date, Company_Informations.Start_WorkDate"
+        ' Add any new SELECT column to this list too. IndexRow keeps identical lines of one invoice
+        ' apart.
+        SqlText += " Group by Discount_Per,Service_Per,SlaveInv.Inv_No,SlaveInv.Sell_Price,SlaveInv.Tax_Per, Users.User_Full_Name, MasterInvoice.Sell_Date,MasterInvoice.point_No,MasterInvoice.Cashier_No,SlaveInv.OfferQty,SlaveInv.Qty,SlaveInv.OfferPrice,SlaveInv.Sell_Price,SlaveInv.Tax_Per,Company_Informations.Comp_AName, Company_Informations.Comp_ShortName, Company_Informations.Comp_Address, Company_Informations.Comp_Phone, Company_Informations.Tax_Number, Company_Informations.Tax_Date, Company_Informations.Start_WorkDate,SlaveInv.IndexRow"
         ' Parameters bind by name, so the order they are added in does not matter.
         SqlCommand.Parameters.AddWithValue("@point_No", Pno)
 

@@ -121,10 +121,9 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
             cmd.Parameters.AddWithValue("@Capten_No", Capten_No)
         End If
         ' SELECT has no aggregates, so every selected column must be listed here, and any column
-        ' added to SELECT must be added here too. Invoice lines that are identical in all these
-        ' columns merge into one row.
+        ' added to SELECT must be added here too. IndexRow keeps identical lines of one invoice apart.
         sql += " Group by Discount_Per,Service_Per,SlaveInv.Inv_No,SlaveInv.Sell_Price,SlaveInv.Tax_Per, Users.User_Full_Name, MasterInvoice.Sell_Date,MasterInvoice.point_No,MasterInvoice.Cashier_No,SlaveInv.OfferQty,SlaveInv.Qty,SlaveInv.OfferPrice,SlaveInv.Sell_Price,SlaveInv.Tax_Per,Company_Informations.Comp_AName, Company_Informations.Comp_ShortName, Company_Informations.Comp_Address, Company_Informations.Comp_Phone, Company_Informations.Tax_Number, " +
-                         "Company_Informations.Tax_Date, Company_Informations.Start_WorkDate"
+                         "Company_Informations.Tax_Date, Company_Informations.Start_WorkDate,SlaveInv.IndexRow"
         cmd.Parameters.AddWithValue("@point_No", Pno)
         If Not StartTime.ToString.Trim = ":" Then
             cmd.Parameters.AddWithValue("@StartDate", Convert.ToDateTime(StartDate & " " & StartTime))
