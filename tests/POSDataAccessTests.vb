@@ -108,4 +108,15 @@ Public Class POSDataAccessTests
         End Try
     End Sub
 
+    ' Another branch's unpaid instalments of the same rental number are neither marked paid nor deleted (find 66).
+    <Fact>
+    Public Sub RentalInstalmentsOfAnotherBranchStayAsTheyAre()
+        CustomerData.InsertCustomerPayment(1, 6601, 50, Date.Today, 100, 0, 1, 1)
+        CustomerData.InsertCustomerPayment(1, 6601, 50, Date.Today, 100, 0, 1, 2)
+        CustomerData.UpdateCustomerPayment(1, 50, 6601, Date.Today, 1, 1, 1)
+        CustomerData.DeleteCustomerPayment(6601, 1, 1)
+        Assert.Equal(1, CInt(fx.Scalar("SELECT COUNT(*) FROM RentalCustomer WHERE No = 6601 AND BranchID = 1 AND P_statuse = 1")))
+        Assert.Equal(1, CInt(fx.Scalar("SELECT COUNT(*) FROM RentalCustomer WHERE No = 6601 AND BranchID = 2 AND P_statuse = 0")))
+    End Sub
+
 End Class

@@ -273,7 +273,7 @@ BranchIDCallCenter=@BranchIDCallCenter where Cust_ID=@CustID and CompID=@CompID 
         Command.Connection = MyConnection
         Command.CommandType = CommandType.Text
         Command.CommandText = "Update   RentalCustomer Set P_value=@P_value,P_statuse=@P_statuse
-where ID=@ID And No=@No  And P_Date=@P_Date"
+where ID=@ID And No=@No  And P_Date=@P_Date And CompID=@CompID And BranchID=@BranchID"
 
 
         Command.Parameters.AddWithValue("@ID", ID)
@@ -307,10 +307,12 @@ where ID=@ID And No=@No  And P_Date=@P_Date"
         Dim Command As New SqlCommand
         Command.Connection = MyConnection
         Command.CommandType = CommandType.Text
-        Command.CommandText = "Delete From RentalCustomer where No=@No And P_statuse <> 1"
+        Command.CommandText = "Delete From RentalCustomer where No=@No And P_statuse <> 1 And CompID=@CompID And BranchID=@BranchID"
 
 
         Command.Parameters.AddWithValue("@No", No)
+        Command.Parameters.AddWithValue("@CompID", CompID)
+        Command.Parameters.AddWithValue("@BranchID", BranchID)
 
 
         Try
