@@ -119,4 +119,13 @@ Public Class POSDataAccessTests
         Assert.Equal(1, CInt(fx.Scalar("SELECT COUNT(*) FROM RentalCustomer WHERE No = 6601 AND BranchID = 2 AND P_statuse = 0")))
     End Sub
 
+    ' An offer running at another branch under the same offer number is not this branch's invoice's offer (find 67).
+    <Fact>
+    Public Sub AnotherBranchsOfferIsNoOfferOnThisBranchsInvoice()
+        fx.Scalar("INSERT INTO MasterInvoice (Invoice_No, Company_No, Branch_No, Sell_Time) VALUES (6701, 1, 1, GETDATE())")
+        fx.Scalar("INSERT INTO Offer (Offer_Id, CompID, BranchID, Effective, Offer_Period_M_Frome, Offer_Period_M_To) VALUES (6701, 1, 2, 0, DATEADD(day, -1, GETDATE()), DATEADD(day, 1, GETDATE()))")
+        fx.Scalar("INSERT INTO OffersDetails (OfferNo, CompID, BranchID, ActiveOfferPrice) VALUES (6701, 1, 2, 1)")
+        Assert.Equal(0, Offer.SelectActiveSaleOfferForPrinting(6701, 1, 1).Rows.Count)
+    End Sub
+
 End Class

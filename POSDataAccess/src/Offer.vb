@@ -2,7 +2,7 @@ Imports System.Data.SqlClient
 Imports POSBuissnes
 ''' <summary>
 ''' Shared data access for offers and their detail rows. Every query is limited to one CompID and
-''' BranchID, except CheckOfferChild and SelectActiveSaleOfferForPrinting.
+''' BranchID, except CheckOfferChild.
 ''' </summary>
 Public Class Offer
 
@@ -548,7 +548,7 @@ Public Class Offer
         Return (dtsource)
 
     End Function
-    Shared Function SelectActiveSaleOfferForPrinting(ByVal InvNo As Integer) As DataTable
+    Shared Function SelectActiveSaleOfferForPrinting(ByVal InvNo As Integer, ByVal CompID As Integer, ByVal BranchID As Integer) As DataTable
 
         ' Any exception is caught here, and the function then returns Nothing instead of a
         ' DataTable.
@@ -560,14 +560,16 @@ Public Class Offer
             Dim dtsource As New DataTable
             Dim adp As New SqlDataAdapter
             dbcommand.Connection = dbconnection
-            ' This query has no CompID or BranchID filter, and the join matches only on offer
-            ' number. The subquery must return at most one invoice, or SQL Server raises an error.
-            ' If no invoice matches, Sell_Time is NULL, BETWEEN is never true, and the table comes
-            ' back empty.
-            dbcommand.CommandText = " SELECT Offer.Offer_Id, Offer.Offer_Name_A, Offer.Offer_Name_E, Offer.Offer_Period_M_Frome,   Offer.Offer_Period_M_To, Offer.Offer_Period_H_Frome, Offer.Offer_Period_H_To,  OffersDetails.ActiveOfferPrice, OffersDetails.ChoseItems FROM OffersDetails  INNER Join Offer ON OffersDetails.OfferNo = Offer.Offer_Id  " _
-          & " WHERE(select MasterInvoice.Sell_Time from MasterInvoice where MasterInvoice.Invoice_No=@InvNo)  BETWEEN Offer.Offer_Period_M_Frome And Offer.Offer_Period_M_To And Offer.Effective = 0 And OffersDetails.ActiveOfferPrice = 1"
+            ' The offers, their details and the invoice are the given company's and branch's, as in
+            ' SelectActiveSaleOffer. If no invoice matches, Sell_Time is NULL, BETWEEN is never
+            ' true, and the table comes back empty.
+            dbcommand.CommandText = " SELECT Offer.Offer_Id, Offer.Offer_Name_A, Offer.Offer_Name_E, Offer.Offer_Period_M_Frome,   Offer.Offer_Period_M_To, Offer.Offer_Period_H_Frome, Offer.Offer_Period_H_To,  OffersDetails.ActiveOfferPrice, OffersDetails.ChoseItems FROM OffersDetails  INNER Join Offer ON OffersDetails.OfferNo = Offer.Offer_Id and OffersDetails.CompID = Offer.CompID and OffersDetails.BranchID = Offer.BranchID " _
+          & " WHERE(select MasterInvoice.Sell_Time from MasterInvoice where MasterInvoice.Invoice_No=@InvNo and MasterInvoice.Company_No=@CompID and MasterInvoice.Branch_No=@BranchID)  BETWEEN Offer.Offer_Period_M_Frome And Offer.Offer_Period_M_To And Offer.Effective = 0 And OffersDetails.ActiveOfferPrice = 1" _
+          & " and OffersDetails.CompID=@CompID and OffersDetails.BranchID=@BranchID "
 
             dbcommand.Parameters.AddWithValue("@InvNo", InvNo)
+            dbcommand.Parameters.AddWithValue("@CompID", CompID)
+            dbcommand.Parameters.AddWithValue("@BranchID", BranchID)
             adp.SelectCommand = dbcommand
             adp.Fill(dtsource)
             Return (dtsource)

@@ -78,7 +78,7 @@ Partial Public Class SalesReportMakerDataAcces
             Try
                 ' The choice between the two inclusive queries rests only on whether this returns
                 ' any row; none of its columns are read.
-                ActiveSaleOffer = Offer.SelectActiveSaleOfferForPrinting(InvoiceID)
+                ActiveSaleOffer = Offer.SelectActiveSaleOfferForPrinting(InvoiceID, CompID, BranchID)
                 If ActiveSaleOffer.Rows.Count <> 0 Then
                     ' Here TotalPrice is Qty * P_Price2 times (1 + Service_Per), (1 + Tax_Per) and
                     ' (1 - Discount_Per). DefrencePrice is the same figure at P_Price1 minus
