@@ -128,4 +128,12 @@ Public Class POSDataAccessTests
         Assert.Equal(0, Offer.SelectActiveSaleOfferForPrinting(6701, 1, 1).Rows.Count)
     End Sub
 
+    ' A branch's new address goes to the server that the caller names (find 65).
+    <Fact>
+    Public Sub BranchAddressGoesToTheCallersServer()
+        fx.Scalar("INSERT INTO Branchs (CompID, BranchNo, IPAdress) VALUES (6501, 65, N'old')")
+        Assert.True(BranchsData.UpdateBranchsIP(fx.Server, fx.Name, "branch65", 6501, 65, "pos"))
+        Assert.Equal("branch65", fx.Scalar("SELECT IPAdress FROM Branchs WHERE CompID = 6501"))
+    End Sub
+
 End Class

@@ -711,7 +711,6 @@ Public Class BranchsData
     End Function
 
     Public Shared Function UpdateBranchsIP(ByVal IPServer As String, ByVal DbNameServer As String, ByVal NewPublicIP As String, ByVal CompID As Integer, ByVal LocalBranchID As Integer, ByVal PwdServer As String) As Boolean
-        IPServer = "devserver.example\sqlexpress"
         ' Update establishment IP at server
         Dim ServerObject As New SqlConnection("data Source=" + IPServer + ";User Id=sa;Password=" + PwdServer + " ;Connect Timeout=45;Initial Catalog=" + DbNameServer + ";")
         Dim ServerCommand As New SqlCommand
