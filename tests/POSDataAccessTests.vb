@@ -136,4 +136,17 @@ Public Class POSDataAccessTests
         Assert.Equal("branch65", fx.Scalar("SELECT IPAdress FROM Branchs WHERE CompID = 6501"))
     End Sub
 
+    ' A sign-out that is not saved reaches the caller as an error, not as Nothing (find 51).
+    <Fact>
+    Public Sub UnsavedSignOutIsNoSilentNothing()
+        Dim folder = Directory.CreateDirectory(Path.Combine(fx.Folder, "down")).FullName
+        File.WriteAllText(Path.Combine(folder, "CS.txt"), SharedModule.Encrypt("Data Source=127.0.0.1,1;Initial Catalog=POS;User Id=sa;Password=pos;Connect Timeout=2;"))
+        Try
+            Directory.SetCurrentDirectory(folder)
+            Assert.ThrowsAny(Of Exception)(Function() UserInOutData.AddUserInOut(5101, Date.Today, Date.Today, Date.Now, 2))
+        Finally
+            Directory.SetCurrentDirectory(fx.Folder)
+        End Try
+    End Sub
+
 End Class

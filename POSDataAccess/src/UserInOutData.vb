@@ -2,7 +2,7 @@ Imports POSBuissnes
 Public Class UserInOutData
     ''' <summary>
     ''' The parameters are untyped, so AddWithValue infers each SQL type from the runtime value
-    ''' passed in. On any failure the exception is discarded and the function returns Nothing.
+    ''' passed in. A failure is passed on to the caller.
     ''' </summary>
     Public Shared Function AddUserInOut(UserId, TodayDate, ActionDate, ActionTime, InOrOut)
         Dim ID As Integer
@@ -27,7 +27,7 @@ Public Class UserInOutData
             ID = objCommand.Parameters("ReturnValue").Value
             Return ID
         Catch ex As Exception
-
+            Throw
         Finally
             If objConnection.State = ConnectionState.Open Then
                 objConnection.Close()
