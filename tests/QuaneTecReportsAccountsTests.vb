@@ -222,6 +222,17 @@ Public Class QuaneTecReportsAccountsTests
         Assert.Equal(2, POSDataAccess.SalesReportMakerDataAcces.printZDiscountreport("03/03/2019", "03/03/2019", ":", ":", -1, 1, 1, 1).Rows.Count)
     End Sub
 
+    ' A customer's credit statement for all branches (-1) lists his credit invoice, less its return: 10 - 4.
+    <Fact>
+    Public Sub CreditStatementOfAllBranchesListsTheInvoices()
+        db.Scalar("INSERT INTO Customers (Cust_ID, Cust_Name, CompID, BranchID) VALUES (6901, N'Statement 6901', 1, 1)")
+        db.Scalar("INSERT INTO MasterInvoice (Invoice_No, point_No, Company_No, Branch_No, Customer_No, payment_type_No, Paid_Value, PointValue, Sell_Date, Sell_Time) VALUES (6901, 1, 1, 1, 6901, 7, 10, 0, '2019-06-09', '2019-06-09 10:00')")
+        db.Scalar("INSERT INTO MasterReturnsProduct (Master_No, point_No, Company_No, Branch_No, ReferanceInvoiceNo, Return_Date, Return_Time) VALUES (6901, 1, 1, 1, 6901, '2019-06-09', '2019-06-09 11:00')")
+        db.Scalar("INSERT INTO SlaveReturnsProduct (Slave_No, PosNo, BranchNo, Item_Barcode, Qty, Sell_Price, Tax_Per, Discount_Per) VALUES (6901, 1, 1, N'3001', 1, 4, 0, 0)")
+        Dim rows = CType(POSDataAccess.ReceiptVoucherData.ReturnCustomerCreditInformationprint(6901, #6/9/2019#, #6/9/2019#, 1, -1), DataTable).Select("vType = 1")
+        Assert.Equal(6.0, CDbl(rows.Single()("Paid_Value")), 3)
+    End Sub
+
     ' A branch's stock that can't be set (its server does not answer) is not taken as set.
     <Fact>
     Public Sub BranchStockUpdateFailureReachesTheCaller()

@@ -1108,13 +1108,13 @@ AND (MasterInvoice_1.Sell_Date <= @EDate) and MasterInvoice_1.Company_No=@CompID
     AS Payment_Value 
    FROM SlaveReturnsProduct   INNER JOIN   MasterReturnsProduct On SlaveReturnsProduct.Slave_No = MasterReturnsProduct.Master_No And 
     SlaveReturnsProduct.PosNo = MasterReturnsProduct.point_No And SlaveReturnsProduct.BranchNo = MasterReturnsProduct.Branch_No  
-   WHERE  MasterReturnsProduct.Company_No =@CompID and MasterReturnsProduct.Branch_No =@BranchID  and 
+   WHERE  MasterReturnsProduct.Company_No =@CompID and MasterReturnsProduct.Branch_No =MasterInvoice.Branch_No  and 
  (MasterReturnsProduct.ReferanceInvoiceNo = MasterInvoice.Invoice_No)), 0) })) As Paid_Value  
   FROM MasterInvoice 
   INNER JOIN  
  Customers On MasterInvoice.Customer_No = Customers.Cust_ID and  MasterInvoice.Company_No =Customers.CompID and MasterInvoice.Branch_No =Customers.BranchID 
    WHERE     (MasterInvoice.payment_type_No = 7) And (MasterInvoice.Sell_Date >= @SDate) And (MasterInvoice.Sell_Date <= @EDate) And 
-    (MasterInvoice.Customer_No = @CustomerNo) and  MasterInvoice.Company_No =@CompID and MasterInvoice.Branch_No =@BranchID   
+    (MasterInvoice.Customer_No = @CustomerNo) and  MasterInvoice.Company_No =@CompID and (MasterInvoice.Branch_No =@BranchID or @BranchID  =-1 )   
  UNION ALL   
  Select     2 As vType, Receipt_Vouchers.Receipt_Voucher_ID, Receipt_Vouchers.Receipt_Voucher_Date, Customers_1.Cust_Name As CustomerName, 
   Case When Receipt_Vouchers.Visibility =0 Then 0 Else Receipt_Vouchers.Receipt_Voucher_Val End As  
