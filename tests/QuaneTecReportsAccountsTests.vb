@@ -233,6 +233,24 @@ Public Class QuaneTecReportsAccountsTests
         Assert.Equal(6.0, CDbl(rows.Single()("Paid_Value")), 3)
     End Sub
 
+    ' A customer's returned profit is his cash return's 3 and his credit return's 1: another
+    ' customer's credit return (9) and another branch's (20) add nothing, nor, with cash chosen,
+    ' his own credit return.
+    <Fact>
+    Public Sub ReturnedProfitOfACustomerTakesOnlyHisCreditReturns()
+        For Each r In {({7001, 7001, 1, 1, 5, 2}), ({7002, 7002, 7, 1, 10, 1}), ({7003, 7001, 7, 2, 20, 0}), ({7004, 7001, 7, 1, 6, 5})}
+            db.Scalar($"INSERT INTO MasterReturnsProduct (Master_No, point_No, Company_No, Branch_No, CustomerNo, PayType, ReferanceInvoiceNo, Return_Date, Return_Time) VALUES ({r(0)}, 1, 1, {r(3)}, {r(1)}, {r(2)}, {r(0)}, '2018-02-02', '2018-02-02 10:00')")
+            db.Scalar($"INSERT INTO SlaveReturnsProduct (Slave_No, PosNo, BranchNo, Item_Barcode, Qty, Sell_Price, Item_Cost, Tax_Per, Service_Per, Discount_Per) VALUES ({r(0)}, 1, {r(3)}, N'3001', 1, {r(4)}, {r(5)}, 0, 0, 0)")
+        Next
+        Dim profit As Object = 0, value As Object = 0, withTax As Object = 0, cost As Object = 0
+        POSDataAccess.SalesReportMakerDataAcces.dtAllCostAndTotalValueOfReturnProductBetweenInv(7001, 7004, ":", ":", profit, value, withTax, cost, -1, False, 1, -1, -1, 7001, -1, -1, -1, -1, 1, 1)
+        Assert.Equal(4.0, CDbl(profit), 3)
+        POSDataAccess.SalesReportMakerDataAcces.dtAllCostAndTotalValueOfReturnProduct("02/02/2018", "02/02/2018", ":", ":", profit, value, withTax, cost, -1, False, 1, -1, -1, 7001, -1, -1, -1, -1, 0, 1, 1)
+        Assert.Equal(4.0, CDbl(profit), 3)
+        POSDataAccess.SalesReportMakerDataAcces.dtAllCostAndTotalValueOfReturnProduct("02/02/2018", "02/02/2018", ":", ":", profit, value, withTax, cost, -1, False, 1, -1, -1, 7001, -1, -1, -1, 1, 0, 1, 1)
+        Assert.Equal(3.0, CDbl(profit), 3)
+    End Sub
+
     ' A branch's stock that can't be set (its server does not answer) is not taken as set.
     <Fact>
     Public Sub BranchStockUpdateFailureReachesTheCaller()

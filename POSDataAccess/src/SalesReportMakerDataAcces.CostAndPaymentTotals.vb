@@ -328,8 +328,13 @@ Partial Public Class SalesReportMakerDataAcces
             sqlcon.Dispose()
         End Try
         ' This runs after the Finally has closed the connection, and only when the query above
-        ' succeeded.
-        CriditReturn = GetCriditReturn(StartDate, EndDate, StarTime, EndTime, TotalRetuensProfit, TotalReturnsValue, TotalReturnsValueWithTax, TotalReturnCost, CashierID, WithTax, SalePriceType, StoreNo)
+        ' succeeded. Credit returns take the same company, branch and filters; with a payment type
+        ' chosen the query above has read that type alone, so none are added.
+        If PaymentID = -1 Then
+            CriditReturn = GetCriditReturn(StartDate, EndDate, StarTime, EndTime, TotalRetuensProfit, TotalReturnsValue, TotalReturnsValueWithTax, TotalReturnCost, CashierID, WithTax, SalePriceType, StoreNo, CmbBranchNo, CmbCustomer, PointNO, GroupItem, ProductID, InvNo, CompID, BranchID)
+        Else
+            CriditReturn = 0
+        End If
         ' TotalRetuensProfit may hold the reader's string, and adding the Double converts it to a
         ' number through late binding.
         TotalRetuensProfit = TotalRetuensProfit + CriditReturn

@@ -134,10 +134,9 @@ Partial Public Class SalesReportMakerDataAcces
         End Try
 
         ' Credit returns (PayType 7) are looked up separately and added to profit only; value,
-        ' value with tax and cost stay as read above. That lookup applies just the invoice range,
-        ' cashier and store; branch, customer, point, group, product and company filters do not
-        ' reach it.
-        CriditReturn = GetCriditReturnBtweenInv(Inv1, Inv2, StarTime, EndTime, TotalRetuensProfit, TotalReturnsValue, TotalReturnsValueWithTax, TotalReturnCost, CashierID, WithTax, SalePriceType, StoreNo)
+        ' value with tax and cost stay as read above. That lookup takes the same invoice range,
+        ' company, branch and filters as the query above.
+        CriditReturn = GetCriditReturnBtweenInv(Inv1, Inv2, StarTime, EndTime, TotalRetuensProfit, TotalReturnsValue, TotalReturnsValueWithTax, TotalReturnCost, CashierID, WithTax, SalePriceType, StoreNo, CmbBranchNo, CmbCustomer, PointNO, GroupItem, ProductID, CompID, BranchID)
         TotalRetuensProfit += CriditReturn
     End Function
 
@@ -146,7 +145,7 @@ Partial Public Class SalesReportMakerDataAcces
     ''' plus StarTime and EndDate plus EndTime, both ends included. The ByRef totals are not
     ''' touched.
     ''' </summary>
-    Public Shared Function GetCriditReturn(StartDate, EndDate, StarTime, EndTime, ByRef TotalRetuensProfit, ByRef TotalReturnsValue, ByRef TotalReturnsValueWithTax, ByRef TotalReturnCost, CashierID, WithTax, SalePriceType, Optional StoreNo = -1) As Double
+    Public Shared Function GetCriditReturn(StartDate, EndDate, StarTime, EndTime, ByRef TotalRetuensProfit, ByRef TotalReturnsValue, ByRef TotalReturnsValueWithTax, ByRef TotalReturnCost, CashierID, WithTax, SalePriceType, Optional StoreNo = -1, Optional CmbBranchNo = -1, Optional CmbCustomer = -1, Optional PointNO = -1, Optional GroupItem = -1, Optional ProductID = -1, Optional InvNo = 0, Optional CompID = -1, Optional BranchID = -1) As Double
         Dim sqlcon As New SqlConnection(ConStr)
         Dim sqlcmd As New SqlCommand
         ' The WithTax False query and the SalePriceType 1 query are the same. Only other price
@@ -181,6 +180,35 @@ Partial Public Class SalesReportMakerDataAcces
         If StoreNo <> -1 Then
             sqlcmd.CommandText = sqlcmd.CommandText & " AND" & "(MasterReturnsProduct.Store_No = @StoreNo)"
             sqlcmd.Parameters.AddWithValue("@StoreNo", StoreNo)
+        End If
+        ' A return's lines are those of its own branch; company, branch and the filters are the
+        ' main query's.
+        sqlcmd.CommandText &= " AND MasterReturnsProduct.Branch_No = SlaveReturnsProduct.BranchNo AND MasterReturnsProduct.Company_No = @CompID AND (MasterReturnsProduct.Branch_No = @BranchID OR @BranchID = -1)"
+        sqlcmd.Parameters.AddWithValue("@CompID", CompID)
+        sqlcmd.Parameters.AddWithValue("@BranchID", BranchID)
+        If CmbBranchNo <> -1 Then
+            sqlcmd.CommandText = sqlcmd.CommandText & " AND" & "(MasterReturnsProduct.Branch_No = @BranchNo)"
+            sqlcmd.Parameters.AddWithValue("@BranchNo", CmbBranchNo)
+        End If
+        If CmbCustomer <> -1 Then
+            sqlcmd.CommandText = sqlcmd.CommandText & " AND" & "(MasterReturnsProduct.CustomerNo = @CmbCustomer)"
+            sqlcmd.Parameters.AddWithValue("@CmbCustomer", CmbCustomer)
+        End If
+        If PointNO <> -1 Then
+            sqlcmd.CommandText = sqlcmd.CommandText & " AND" & "(MasterReturnsProduct.point_No =@PointNO)"
+            sqlcmd.Parameters.AddWithValue("@PointNO", PointNO)
+        End If
+        If GroupItem <> -1 Then
+            sqlcmd.CommandText = sqlcmd.CommandText & " AND" & "(SlaveReturnsProduct.Sub_Cat_ID =@GroupItem)"
+            sqlcmd.Parameters.AddWithValue("@GroupItem", GroupItem)
+        End If
+        If ProductID IsNot Nothing AndAlso ProductID.ToString <> "-1" Then
+            sqlcmd.CommandText = sqlcmd.CommandText & " AND" & "(SlaveReturnsProduct.Item_Barcode =@ProductID)"
+            sqlcmd.Parameters.AddWithValue("@ProductID", ProductID)
+        End If
+        If InvNo <> 0 Then
+            sqlcmd.CommandText = sqlcmd.CommandText & " AND" & "(MasterReturnsProduct.ReferanceInvoiceNo =@InvNo)"
+            sqlcmd.Parameters.AddWithValue("@InvNo", InvNo)
         End If
 
 
@@ -220,7 +248,7 @@ Partial Public Class SalesReportMakerDataAcces
     ''' does. StarTime, EndTime and the ByRef totals
     ''' are not used.
     ''' </summary>
-    Public Shared Function GetCriditReturnBtweenInv(Inv1, Inv2, StarTime, EndTime, ByRef TotalRetuensProfit, ByRef TotalReturnsValue, ByRef TotalReturnsValueWithTax, ByRef TotalReturnCost, CashierID, WithTax, SalePriceType, Optional StoreNo = -1) As Double
+    Public Shared Function GetCriditReturnBtweenInv(Inv1, Inv2, StarTime, EndTime, ByRef TotalRetuensProfit, ByRef TotalReturnsValue, ByRef TotalReturnsValueWithTax, ByRef TotalReturnCost, CashierID, WithTax, SalePriceType, Optional StoreNo = -1, Optional CmbBranchNo = -1, Optional CmbCustomer = -1, Optional PointNO = -1, Optional GroupItem = -1, Optional ProductID = -1, Optional CompID = -1, Optional BranchID = -1) As Double
         Dim sqlcon As New SqlConnection(ConStr)
         Dim sqlcmd As New SqlCommand
         If WithTax = False Then
@@ -243,6 +271,31 @@ Partial Public Class SalesReportMakerDataAcces
         If StoreNo <> -1 Then
             sqlcmd.CommandText = sqlcmd.CommandText & " AND" & "(MasterReturnsProduct.Store_No = @StoreNo)"
             sqlcmd.Parameters.AddWithValue("@StoreNo", StoreNo)
+        End If
+        ' A return's lines are those of its own branch; company, branch and the filters are the
+        ' main query's.
+        sqlcmd.CommandText &= " AND MasterReturnsProduct.Branch_No = SlaveReturnsProduct.BranchNo AND MasterReturnsProduct.Company_No = @CompID AND (MasterReturnsProduct.Branch_No = @BranchID OR @BranchID = -1)"
+        sqlcmd.Parameters.AddWithValue("@CompID", CompID)
+        sqlcmd.Parameters.AddWithValue("@BranchID", BranchID)
+        If CmbBranchNo <> -1 Then
+            sqlcmd.CommandText = sqlcmd.CommandText & " AND" & "(MasterReturnsProduct.Branch_No = @BranchNo)"
+            sqlcmd.Parameters.AddWithValue("@BranchNo", CmbBranchNo)
+        End If
+        If CmbCustomer <> -1 Then
+            sqlcmd.CommandText = sqlcmd.CommandText & " AND" & "(MasterReturnsProduct.CustomerNo = @CmbCustomer)"
+            sqlcmd.Parameters.AddWithValue("@CmbCustomer", CmbCustomer)
+        End If
+        If PointNO <> -1 Then
+            sqlcmd.CommandText = sqlcmd.CommandText & " AND" & "(MasterReturnsProduct.point_No =@PointNO)"
+            sqlcmd.Parameters.AddWithValue("@PointNO", PointNO)
+        End If
+        If GroupItem <> -1 Then
+            sqlcmd.CommandText = sqlcmd.CommandText & " AND" & "(SlaveReturnsProduct.Sub_Cat_ID =@GroupItem)"
+            sqlcmd.Parameters.AddWithValue("@GroupItem", GroupItem)
+        End If
+        If ProductID IsNot Nothing AndAlso ProductID.ToString <> "-1" Then
+            sqlcmd.CommandText = sqlcmd.CommandText & " AND" & "(SlaveReturnsProduct.Item_Barcode =@ProductID)"
+            sqlcmd.Parameters.AddWithValue("@ProductID", ProductID)
         End If
 
         Try
