@@ -52,7 +52,7 @@ Partial Public Class SalesReportMakerDataAcces
              & "* (1 - SlaveInv.Discount_Per)))) ELSE 0 END) AS ' Tax 0', " _
               & "Company_Informations.Comp_AName, Company_Informations.Comp_ShortName, Company_Informations.Comp_Address, Company_Informations.Comp_Phone, Company_Informations.Tax_Number, " _
             & "Company_Informations.Tax_Date, Company_Informations.Start_WorkDate " _
-            & "FROM SlaveInv INNER JOIN MasterInvoice ON SlaveInv.Inv_No = MasterInvoice.Invoice_No AND MasterInvoice.point_No = SlaveInv.POSNo INNER JOIN Users ON MasterInvoice.Cashier_No = Users.Users_ID INNER JOIN Company_Informations ON Company_Informations.Comp_ID = MasterInvoice.Company_No " _
+            & "FROM SlaveInv INNER JOIN MasterInvoice ON SlaveInv.Inv_No = MasterInvoice.Invoice_No AND MasterInvoice.point_No = SlaveInv.POSNo and MasterInvoice.Company_No=SlaveInv.CompID and MasterInvoice.Branch_No =SlaveInv.BranchNo INNER JOIN Users ON MasterInvoice.Cashier_No = Users.Users_ID and MasterInvoice.Company_No=Users.CompID and MasterInvoice.Branch_No =Users.BranchID INNER JOIN Company_Informations ON Company_Informations.Comp_ID = MasterInvoice.Company_No " _
             & "WHERE (MasterInvoice.Sell_Time >= @StartDate) AND (MasterInvoice.Sell_Time <= @EndDate) " _
             & " AND (MasterInvoice.point_No=@point_No) "
 

@@ -66,7 +66,7 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
                             "Company_Informations.Comp_AName, Company_Informations.Comp_ShortName, Company_Informations.Comp_Address, Company_Informations.Comp_Phone, Company_Informations.Tax_Number, " +
                             "Company_Informations.Tax_Date, Company_Informations.Start_WorkDate FROM SlaveInv INNER JOIN MasterInvoice ON SlaveInv.Inv_No = MasterInvoice.Invoice_No " +
                             "AND MasterInvoice.point_No = SlaveInv.POSNo AND MasterInvoice.Branch_No = SlaveInv.BranchNo INNER JOIN " +
-                        "Users ON MasterInvoice.Cashier_No = Users.Users_ID INNER JOIN " +
+                        "Users ON MasterInvoice.Cashier_No = Users.Users_ID AND MasterInvoice.Branch_No = Users.BranchID INNER JOIN " +
                             "Company_Informations ON Company_Informations.Comp_ID = MasterInvoice.Company_No" +
                         " WHERE (MasterInvoice.Sell_Date >= @StartDate) AND (MasterInvoice.Sell_Date <= @EndDate) "
         ' A time that trims to ":" means no time was given, and the range then starts at midnight.
@@ -111,7 +111,7 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
                         "Company_Informations.Comp_AName, Company_Informations.Comp_ShortName, Company_Informations.Comp_Address, Company_Informations.Comp_Phone, Company_Informations.Tax_Number, " +
                         "Company_Informations.Tax_Date, Company_Informations.Start_WorkDate FROM SlaveInv INNER JOIN MasterInvoice ON SlaveInv.Inv_No = MasterInvoice.Invoice_No " +
                         "AND MasterInvoice.point_No = SlaveInv.POSNo AND MasterInvoice.Branch_No = SlaveInv.BranchNo INNER JOIN " +
-                        "Users ON MasterInvoice.Cashier_No = Users.Users_ID INNER JOIN " +
+                        "Users ON MasterInvoice.Cashier_No = Users.Users_ID AND MasterInvoice.Branch_No = Users.BranchID INNER JOIN " +
                         "Company_Informations ON Company_Informations.Comp_ID = MasterInvoice.Company_No" +
                         " WHERE (MasterInvoice.Sell_Time >= @StartDate) AND (MasterInvoice.Sell_Time <= @EndDate)  AND (MasterInvoice.point_No=@point_No) "
         ' A Capten_No of -1 means all cashiers. This filter must be appended before the GROUP BY
