@@ -113,6 +113,18 @@ Public Class QuaneTecPurchaseReportTests
         Assert.Equal(2, Purchase.PrintPurchases(CInt(listed(1)("Purchase_No"))).Rows.Count)
     End Sub
 
+    ' The quick search for a supplier lists the invoice that sold his item, not the other one.
+    <Fact>
+    Public Sub QuickSearchForASupplierListsHisInvoicesOnly()
+        For Each n In {7301, 7302}
+            db.Scalar($"INSERT INTO Products (P_ID, P_Barcode, P_EDesc, SupplierNo, CompID, BranchID) VALUES (N'{n}', N'{n}', N'Item {n}', {If(n = 7301, 73, 0)}, 1, 1)")
+            db.Scalar($"INSERT INTO MasterInvoice (Invoice_No, point_No, Company_No, Branch_No, Sell_Date, Sell_Time) VALUES ({n}, 1, 1, 1, '2016-03-07', '2016-03-07 10:00')")
+            db.Scalar($"INSERT INTO SlaveInv (Inv_No, POSNo, CompID, BranchNo, Item_Barcode, Qty, Sell_Price) VALUES ({n}, 1, 1, 1, N'{n}', 1, 5)")
+        Next
+        Dim found = POSDataAccess.SalesReportMakerDataAcces.dtAllMasterInvoicesQuickSearch("07/03/2016", "07/03/2016", ":", ":", -1, -1, -1, -1, -1, "Invoice_No", "", 73, -1, -1)
+        Assert.Equal({7301}, found.Rows.Cast(Of DataRow)().Select(Function(r) CInt(r("Invoice_No"))))
+    End Sub
+
     ' The batch-number search of the sales tab hands the invoice of the card payment double-clicked
     ' there to the report's batch filter: the report lists that invoice alone, and its spend per
     ' visitor, with no visitor counts on the day's invoices, is a number.

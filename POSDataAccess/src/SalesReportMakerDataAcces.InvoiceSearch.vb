@@ -246,8 +246,10 @@ point_No,CardType,payment_type_No ,Branch_No  FROM MasterInvoice  WHERE (Sell_Ti
             Cmd.Parameters.AddWithValue("@CustomerID", CustomerID)
         End If
 
+        ' With no Products join here, the supplier is matched through the invoice's lines: an
+        ' invoice with at least one of his items is kept.
         If Not Sup_ID = 0 Then
-            Cmd.CommandText &= " And Products.SupplierNo = @Sup_ID"
+            StrSQL &= " AND EXISTS (SELECT 1 FROM SlaveInv INNER JOIN Products ON Products.P_Barcode = SlaveInv.Item_Barcode AND Products.BranchID = SlaveInv.BranchNo WHERE SlaveInv.Inv_No = MasterInvoice.Invoice_No AND SlaveInv.POSNo = MasterInvoice.point_No AND SlaveInv.BranchNo = MasterInvoice.Branch_No AND Products.SupplierNo = @Sup_ID) "
             Cmd.Parameters.AddWithValue("@Sup_ID", Sup_ID)
         End If
 
