@@ -125,6 +125,16 @@ Public Class QuaneTecPurchaseReportTests
         Assert.Equal({7301}, found.Rows.Cast(Of DataRow)().Select(Function(r) CInt(r("Invoice_No"))))
     End Sub
 
+    ' The quick search for credit sales lists the credit invoice, not the cash one.
+    <Fact>
+    Public Sub QuickSearchForAPaymentTypeListsItsInvoicesOnly()
+        For Each n In {7311, 7317}
+            db.Scalar($"INSERT INTO MasterInvoice (Invoice_No, point_No, Company_No, Branch_No, payment_type_No, Sell_Date, Sell_Time) VALUES ({n}, 1, 1, 1, {n - 7310}, '2016-03-08', '2016-03-08 10:00')")
+        Next
+        Dim found = POSDataAccess.SalesReportMakerDataAcces.dtAllMasterInvoicesQuickSearch("08/03/2016", "08/03/2016", ":", ":", -1, -1, 7, -1, -1, "Invoice_No", "", 0, -1, -1)
+        Assert.Equal({7317}, found.Rows.Cast(Of DataRow)().Select(Function(r) CInt(r("Invoice_No"))))
+    End Sub
+
     ' The batch-number search of the sales tab hands the invoice of the card payment double-clicked
     ' there to the report's batch filter: the report lists that invoice alone, and its spend per
     ' visitor, with no visitor counts on the day's invoices, is a number.

@@ -226,6 +226,19 @@ point_No,CardType,payment_type_No ,Branch_No  FROM MasterInvoice  WHERE (Sell_Ti
             Cmd.Parameters.AddWithValue("@Customer_No", Customer_No)
         End If
 
+        ' As in the full search: Nothing, DBNull and -1 mean any payment type, and tax-free
+        ' invoices are picked by their card number.
+        If Not IsNothing(payment_type_No) Then
+            If Not payment_type_No.Equals(DBNull.Value) AndAlso Not payment_type_No = -1 Then
+                If Not payment_type_No = SalesReportMaker_CustomerCarsDataAcces.PaymentsTypes.Tax_Free Then
+                    StrSQL &= " AND (MasterInvoice.payment_type_No = @payment_type_No)"
+                    Cmd.Parameters.AddWithValue("@payment_type_No", payment_type_No)
+                Else
+                    StrSQL &= " AND (MasterInvoice.Tax_free_Card_No Is Not NULL)"
+                End If
+            End If
+        End If
+
         If Not Point_Number = -1 Then
             StrSQL &= " AND (MasterInvoice.point_No = @point_No)"
             Cmd.Parameters.AddWithValue("@point_No", Point_Number)
