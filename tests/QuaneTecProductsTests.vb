@@ -295,6 +295,48 @@ Public Class QuaneTecProductsTests
         Assert.Equal("7140001.png", name)
         Assert.True(File.Exists(Path.Combine(db.Folder, "..", "Images", "Products", "items", "7140001.png")))
     End Sub
+    ' A display-screen image picked through btnDisplayScreen_Click (with the view image on, as the
+    ' item image's button leaves it) is shown and named after the barcode.
+    <Fact>
+    Public Sub DisplayScreenImagePickedIsShownAndNamed()
+        Dim picked = Path.Combine(db.Folder, "view.png")
+        Using bmp As New Drawing.Bitmap(4, 4)
+            bmp.Save(picked)
+        End Using
+        Dim images = GetType(frm_Products).Assembly.GetType("QuaneTec.gModule")
+        images.GetField("ItemImage").SetValue(Nothing, CShort(0))
+        images.GetField("ViewImage").SetValue(Nothing, CShort(1))
+        Dim name As String = Nothing, shown As Boolean
+        OnSta(Sub()
+                  Using card As New frm_Products
+                      card.Show()
+                      card.txtP_Barcode.Text = "7150001"
+                      ' The open dialog is given the file name and its Open button pressed, once it has
+                      ' listed its folder (its file view's pictures are drawn by a thread of its own).
+                      Dim tm As New System.Windows.Forms.Timer With {.Interval = 100}
+                      Dim ticks = 0
+                      AddHandler tm.Tick, Sub()
+                                              Dim dlgForm = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Visible AndAlso f.GetType().Name = "DialogForm")
+                                              If dlgForm Is Nothing Then Return
+                                              ticks += 1
+                                              If ticks < 20 Then Return
+                                              tm.Stop()
+                                              Dim dialog = dlgForm.GetType().GetField("owner", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(dlgForm)
+                                              Dim field As Func(Of String, Object) = Function(n) GetType(FileDialog).GetField(n, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(dialog)
+                                              CType(field("fileNameComboBox"), ComboBox).Text = picked
+                                              CType(field("openSaveButton"), Button).PerformClick()
+                                          End Sub
+                      tm.Start()
+                      CallPrivate(card, "btnDisplayScreen_Click", card, EventArgs.Empty)
+                      tm.Dispose()
+                      name = card.txtDisplayScreenPathcc.Text
+                      shown = card.imgDisplayScreen.Image IsNot Nothing
+                  End Using
+              End Sub)
+        images.GetField("ViewImage").SetValue(Nothing, CShort(0))
+        Assert.Equal("7150001.png", name)
+        Assert.True(shown)
+    End Sub
     ' The Motex scale list of a company whose prices include tax names its name columns item_name
     ' and item_name2, as the list without tax does.
     <Fact>

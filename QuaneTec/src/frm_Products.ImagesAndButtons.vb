@@ -471,7 +471,7 @@ Partial Public Class frm_Products
     End Sub
 
     Private Sub btnDisplayScreen_Click(sender As Object, e As EventArgs)
-        imgType = 0
+        imgType = 2
         ReadImage(txtDisplayScreenPathcc, imgDisplayScreen)
 
     End Sub
