@@ -94,6 +94,28 @@ Public Class QuaneTecCustomerJobsTests
         Assert.Equal(1, CInt(db.Scalar("SELECT COUNT(*) FROM RentalCustomer WHERE No = 703 AND P_statuse = 1")))
     End Sub
 
+    ' Save pressed on a tenant of four yearly instalments of 300, the first paid, keeps the paid one
+    ' and spreads the 900 left over the three unpaid: four instalments of 1200 in all.
+    <Fact>
+    Public Sub RentalSavedWithAPaidInstalmentKeepsItsTotal()
+        db.Scalar("INSERT INTO Customers (Cust_ID, Cust_Grp_No, Cust_Name, Cust_Phone, Cust_Address, CompID, BranchID) VALUES (707, 2, N'Tenant 707', N'0797070707', N'', 1, 1)")
+        For i = 1 To 4
+            Customer.InsertCustomerPayment(i, 707, 300, New Date(2024, 3 * i - 2, 1), 1200, 1)
+        Next
+        db.Scalar("UPDATE RentalCustomer SET P_statuse = 1 WHERE No = 707 AND ID = 1")
+        OnSta(Sub()
+                  Using rental As New frm_Rental
+                      rental.Show()
+                      Dim row = rental.DG_Custmer.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells("Col_No1").Value) = 707)
+                      CallPrivate(rental, "DG_Custmer_CellClick", rental.DG_Custmer, New DataGridViewCellEventArgs(0, row.Index))
+                      rental.Btn_Save.PerformClick()
+                  End Using
+              End Sub)
+        Assert.Equal(1, CInt(db.Scalar("SELECT COUNT(*) FROM RentalCustomer WHERE No = 707 AND ID = 1 AND P_statuse = 1")))
+        Assert.Equal(4, CInt(db.Scalar("SELECT COUNT(*) FROM RentalCustomer WHERE No = 707")))
+        Assert.Equal(1200.0, CDbl(db.Scalar("SELECT SUM(P_value) FROM RentalCustomer WHERE No = 707")), 3)
+    End Sub
+
     ' Two tenants added by the rental screen's New customer get two numbers, each the next that the
     ' customer window proposes, and the rental list shows each under its own.
     <Fact>

@@ -186,14 +186,16 @@ Public Class frm_Rental
     End Sub
 
     ''' <summary>
-    ''' Save removes the customer's stored installments and builds the schedule again. The reload
-    ''' right after the removal is empty, so numbering starts at Rows.Count + 1 = 1 and runs for
-    ''' Label6 installments.
+    ''' Save removes the customer's unpaid installments and builds them again. The paid ones stay,
+    ''' so numbering starts at Rows.Count + 1 after them and runs for Label6 installments.
     ''' </summary>
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Btn_Save.Click
         Dim _Totalmonth As Double
         Dim _Months As Double
         If txt_No.Text <> "" Then
+            ' With paid installments, Label6 and Label11 are first recounted over the unpaid ones
+            ' and what is left of the contract, as after a voucher.
+            If txt_paymment.Text <> "" Then ComboBox2_SelectedIndexChanged(ComboBox2, EventArgs.Empty)
             POSBuissnes.Customer.RemoveCustomerPayment(CInt(Val(txt_No.Text)), CompID, LocalBranchNo)
             DG_Payment.DataSource = POSBuissnes.Customer.SelectAll_RentCustomerPayment(CInt(txt_No.Text), CompID, LocalBranchNo).Tables(0)
             Dim _startdate As Date = DateTimePicker1.Text
