@@ -633,6 +633,58 @@ Public Class QuaneTecFrontOfficeTests
         Assert.Equal(3.0, cost)
     End Sub
 
+    ' An invoice already split (type 8) on the day's invoices keeps its one split when the list is
+    ' saved again: the split dialog opens once, for the change, and no payment row is doubled.
+    <Fact>
+    Public Sub SavedSplitIsNotAskedForOrAddedAgain()
+        Dim invoice = CashSale("9486", "Tea box", 25, 0)
+        Dim asked As Integer
+        ' The company and branch that the login sets, which the saved type is written for.
+        POSBuissnes.PrintCrystalReport.r_CompID = 1
+        POSBuissnes.PrintCrystalReport.r_BranchID = 1
+        Screens.OnSta(Sub()
+                          Using frm As New Frm_AllInvoiceOfTheCurrentDay("0")
+                              frm.Show()
+                              Dim row = frm.gvAllMasterInvoice.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CInt(r.Cells("Col_InvoiceNo").Value) = invoice)
+                              row.Cells("Col_typPay").Value = 8
+                              Screens.CallPrivate(frm, "gvAllMasterInvoice_CellEndEdit", frm.gvAllMasterInvoice, New DataGridViewCellEventArgs(13, row.Index))
+                              ' Each time the split dialog opens, 25 is paid in cash.
+                              Dim tm As New System.Windows.Forms.Timer With {.Interval = 100}
+                              AddHandler tm.Tick, Sub()
+                                                      Dim m = Application.OpenForms.OfType(Of Frm_MultiPayment2)().FirstOrDefault()
+                                                      If m Is Nothing OrElse Not m.Visible Then Return
+                                                      tm.Stop()
+                                                      asked += 1
+                                                      Screens.Find(Of DataGridView)(m, "Gv_multiPayment").Rows(0).Cells("col_Value").Value = 25
+                                                      Screens.Press(m, "btnDone")
+                                                      tm.Start()
+                                                  End Sub
+                              tm.Start()
+                              frm.Btn_Save.PerformClick()
+                              frm.Btn_Save.PerformClick()
+                              tm.Dispose()
+                          End Using
+                      End Sub)
+        Assert.Equal(1, asked)
+        Assert.Equal(1, CInt(db.Scalar("SELECT COUNT(*) FROM MixPayment WHERE Inv_No = " & invoice)))
+    End Sub
+
+    ' A cash sale of one item saved straight to the tables under the next invoice number, moved the
+    ' given days from today.
+    Private Function CashSale(ByVal barcode As String, ByVal name As String, ByVal price As Double, ByVal days As Integer) As Integer
+        Dim invoice = CInt(db.Scalar("SELECT ISNULL(MAX(Invoice_No), 0) + 1 FROM MasterInvoice"))
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_Tax, P_Price1, P_IsActive, CompID, BranchID) VALUES (N'" & barcode & "', N'" & barcode & "', N'" & name & "', N'" & name & "', 1, " & price & ", 1, 1, 1)")
+        Dim lines As New DataTable
+        For Each c In {"IndexRow", "IsReplP1P2", "SalePrice", "P2", "Tax", "Barcode", "ItemName", "G_ID", "Unit_No", "Quantity", "Services", "P_Cost", "Discount", "OfferQty", "OfferPrice", "P_ID"}
+            lines.Columns.Add(c)
+        Next
+        lines.Rows.Add(1, False, price, price, 0, barcode, name, 1, 1, 1, 0, 0, 0, 0, 0, barcode)
+        Call New POSDataAccess.InvoiceDataAcces().AddNew_MasterInvoice(invoice, Date.Today, Date.Now, 0, 1, 1, 1, 1, 1, 1, Date.Today.Year, price, 1, 1, 1, -1, "-1", "-1", "-1", -1, -1, price, "-1",
+                                                                       lines, "", "", "", "", "", "", "0", 1, 0, "", 0, 1, 1, -1, False, "0", False)
+        db.Scalar("UPDATE MasterInvoice SET Sell_Date = CAST(DATEADD(day, " & days & ", GETDATE()) AS date), Sell_Time = DATEADD(day, " & days & ", GETDATE()) WHERE Invoice_No = " & invoice)
+        Return invoice
+    End Function
+
     ' The close cash's drawer total, as the sales screen reads it before closing.
     Private Shared Function CashBox(ByVal frm As frmFrontOffice) As Double
         Return CDbl(GetType(frmFrontOffice).GetMethod("GetCashBox", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(frm, Nothing))

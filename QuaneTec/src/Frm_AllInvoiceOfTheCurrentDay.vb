@@ -639,15 +639,15 @@ Public Class Frm_AllInvoiceOfTheCurrentDay
     End Sub
 
     ''' <summary>
-    ''' Every row is saved on each click, not just edited ones. For each row left at type 8 the
-    ''' multi-payment dialog opens again. CheckMulti must run before UpdatePayType because it reads
-    ''' the stored type to decide whether to delete the old multi-payment rows.
+    ''' Every row is saved on each click, not just edited ones. The multi-payment dialog opens only
+    ''' for a row changed to type 8; an invoice already stored as type 8 keeps its split.
+    ''' CheckMulti and that check must run before UpdatePayType because they read the stored type.
     ''' </summary>
     Private Sub Btn_Save_Click(sender As Object, e As EventArgs) Handles Btn_Save.Click
         If IsSaveOk Then
             For i = 0 To gvAllMasterInvoice.Rows.Count - 1
                 If gvAllMasterInvoice.Rows(i).Cells("Col_typPay").Value = 8 Then
-                    MultiPayments(gvAllMasterInvoice.Rows(i).Cells("Col_InvoiceNo").Value, gvAllMasterInvoice.Rows(i).Cells("Col_typPay").Value)
+                    If POSBuissnes.Invoice.GetPayType(gvAllMasterInvoice.Rows(i).Cells("Col_InvoiceNo").Value) <> 8 Then MultiPayments(gvAllMasterInvoice.Rows(i).Cells("Col_InvoiceNo").Value, gvAllMasterInvoice.Rows(i).Cells("Col_typPay").Value)
                 Else
                     CheckMulti(gvAllMasterInvoice.Rows(i).Cells("Col_InvoiceNo").Value)
                 End If
