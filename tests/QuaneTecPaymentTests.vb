@@ -16,10 +16,11 @@ Public Class QuaneTecPaymentTests
 
     ' frmFrontOffice's call: held, F5, salesman, tax, customer, EBT count, before tax, total, EBT
     ' customer, EBT total, call centre, extension, salesman, pharmacy, discount.
-    Private Function Pay(ByVal act As Action(Of frmPayment2), Optional ByVal customer As Integer = 1) As frmPayment2
+    ' An EBT customer's sale (ebt > 0) passes the EBT share and the total before it, as for 1000000.
+    Private Function Pay(ByVal act As Action(Of frmPayment2), Optional ByVal customer As Integer = 1, Optional ByVal total As Double = 25.0, Optional ByVal ebt As Double = 0) As frmPayment2
         Dim frm As frmPayment2 = Nothing
         OnSta(Sub()
-                  frm = New frmPayment2(False, False, 0, 0D, "Cash customer", "0.00", 25.0, 25.0, False, 0, "", "", "0", "0", 0D)
+                  frm = New frmPayment2(False, False, 0, 0D, "Cash customer", ebt.ToString("0.00"), total, total, ebt > 0, ebt, "", "", "0", "0", 0D)
                   frm.nPaymentsType = 1
                   frm.SelectedValueCustomerCombo = customer
                   frm.CashierID = 1
@@ -103,6 +104,20 @@ Public Class QuaneTecPaymentTests
         Finally
             db.Scalar("UPDATE SettingsProgram SET Status = '0' WHERE ID = 263")
         End Try
+    End Sub
+
+    ' An EBT customer pays 100 of a sale of 1600 in food stamps; the 1,500.00 left, offered for the
+    ' card, is paid whole by it.
+    <Fact>
+    Public Sub CardPaysTheWholeBalanceLeftAfterFoodStamps()
+        Dim frm = Pay(Sub(f)
+                          Find(Of ComboBox)(f, "cmbcreditCardType").SelectedValue = CInt(frmPayment2.PaymentsTypes.FoodStamp)
+                          Find(Of TextBox)(f, "Txt_payment").Text = "100"
+                          Press(f, "Btn_CardReader", "btnDone")
+                          If Not f.bIsDoneAndSave Then f.Close()
+                      End Sub, 1000000, 1600.0, 100.0)
+        Assert.True(frm.bIsDoneAndSave)
+        Assert.Equal(1500.0, CDbl(frm.DtMultiPayment.Select("PaymentType = '" & CInt(frmPayment2.PaymentsTypes.Visa) & "'").Single()("PayValue")))
     End Sub
 
     ' On credit what is left is owed by the customer; the cash customer (1) gets no credit.

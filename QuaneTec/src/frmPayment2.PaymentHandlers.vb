@@ -145,7 +145,7 @@ Partial Public Class frmPayment2
                 End If
                 ' After a food-stamp payment the method switches to Visa for the balance.
                 cmbcreditCardType.SelectedValue = CInt(PaymentsTypes.Visa)
-                Txt_payment.Text = nLastPayValue.ToString("N2")
+                Txt_payment.Text = nLastPayValue.ToString("0.00")
                 Txt_payment.Tag = Txt_payment.Text
 
             ElseIf (cmbcreditCardType.SelectedValue <> PaymentsTypes.FoodStamp) Then
