@@ -669,6 +669,27 @@ Public Class QuaneTecFrontOfficeTests
         Assert.Equal(1, CInt(db.Scalar("SELECT COUNT(*) FROM MixPayment WHERE Inv_No = " & invoice)))
     End Sub
 
+    ' The close cash's own screen starts at the day of the last closing: a cash sale of 54.25 made
+    ' that day (yesterday) is in its Z report's cash total, not today's sales alone.
+    <Fact>
+    Public Sub CloseCashZReportCountsTheCashSinceTheLastClosingDay()
+        Dim invoice = CashSale("9487", "Cake tin", 54.25, -1)
+        Dim spool = NewSpool()
+        Screens.OnSta(Sub()
+                          For Each start In {Date.Today, Date.Today.AddDays(-1)}
+                              Using frm As New frmReceiptCash
+                                  frm.dtpStartDate.Value = start
+                                  frm.GetCashBox()
+                                  Dim day = GetType(frmReceiptCash).Assembly.GetType("QuaneTec.variables")
+                                  frm.printZcash(day.GetField("userFdate").GetValue(Nothing), day.GetField("userTdate").GetValue(Nothing),
+                                                 day.GetField("userFtime").GetValue(Nothing), day.GetField("userTtime").GetValue(Nothing), 1, 1)
+                              End Using
+                          Next
+                      End Sub)
+        Dim cash = Directory.GetFiles(spool, "*SelesZByDayAr2*").OrderBy(Function(f) f).Select(Function(f) CDbl(Text.RegularExpressions.Regex.Match(File.ReadAllText(f), "lblCashTotal = (\S+)").Groups(1).Value)).ToArray()
+        Assert.Equal(cash(0) + 54.25, cash(1), 2)
+    End Sub
+
     ' A cash sale of one item saved straight to the tables under the next invoice number, moved the
     ' given days from today.
     Private Function CashSale(ByVal barcode As String, ByVal name As String, ByVal price As Double, ByVal days As Integer) As Integer

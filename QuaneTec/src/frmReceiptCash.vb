@@ -265,8 +265,8 @@ Public Class frmReceiptCash
         variables.userTdate = Format(userTdate, "dd/MM/yyyy")
         variables.userFtime = userFtime
         variables.userTtime = userTtime
-        FillExpenses(variables.userTdate, variables.userTdate, userFtime, userTtime, Capten_No, Pno) ' outlay
-        FillGV_AllMasterInvoice(variables.userTdate, variables.userTdate, userFtime, userTtime, Capten_No, Pno) ' cash Total
+        FillExpenses(variables.userFdate, variables.userTdate, userFtime, userTtime, Capten_No, Pno) ' outlay
+        FillGV_AllMasterInvoice(variables.userFdate, variables.userTdate, userFtime, userTtime, Capten_No, Pno) ' cash Total
 
 
         FilldataMasterReturnProducts(variables.userFdate, variables.userTdate, userFtime, userTtime, Capten_No, Pno)
