@@ -168,8 +168,8 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
             _EndTime = mtbEndTime.Text
         End If
 
-        ' The discount boxes hold percents and are sent as fractions, so 15 becomes 0.15. CDbl
-        ' throws on an empty or non-numeric box, so both boxes must hold a number before a reload.
+        ' The discount boxes hold percents and are sent as fractions, so 15 becomes 0.15. Val reads
+        ' an empty box as 0, as the other reloads of this screen do.
         dtAllMasterInvoice = SalesReport_CustomerCarsMaker.dtAllMasterInvoices(dtpStartDate.Value.ToShortDateString, dtpEndDate.Value.ToShortDateString, _StartTime, _EndTime,
                                                                                 cmdCashier.SelectedValue,
                                                                                 cmdCustomers.SelectedValue,
@@ -177,8 +177,8 @@ Partial Public Class frmSalesReport_CustomerCarsMaker_CustomerCars
                                                                                 cmdProduct.SelectedValue,
                                                                                 cmbGroupItem.SelectedValue,
                                                                                 cmdTax.SelectedValue,
-                                                                                CDbl(mtbStartDiscount.Text) / 100,
-                                                                                CDbl(mtbEndDiscount.Text) / 100,
+                                                                                Val(mtbStartDiscount.Text) / 100,
+                                                                                Val(mtbEndDiscount.Text) / 100,
                                                                                 cmdPoints.SelectedValue,
                                                                                 cmdOrderType.SelectedValue, -1, "Invoice_No", "")
         Me.gvAllMasterInvoice.DataSource = dtAllMasterInvoice
