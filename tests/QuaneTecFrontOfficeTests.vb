@@ -633,8 +633,9 @@ Public Class QuaneTecFrontOfficeTests
         Assert.Equal(3.0, cost)
     End Sub
 
-    ' An invoice already split (type 8) on the day's invoices keeps its one split when the list is
-    ' saved again: the split dialog opens once, for the change, and no payment row is doubled.
+    ' An invoice of 25 split (type 8) on the day's invoices into 10 in cash and 15 by card keeps
+    ' that split when the list is saved again: the split dialog opens once, for the change, and its
+    ' rows are stored as entered, none doubled.
     <Fact>
     Public Sub SavedSplitIsNotAskedForOrAddedAgain()
         Dim invoice = CashSale("9486", "Tea box", 25, 0)
@@ -648,14 +649,15 @@ Public Class QuaneTecFrontOfficeTests
                               Dim row = frm.gvAllMasterInvoice.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CInt(r.Cells("Col_InvoiceNo").Value) = invoice)
                               row.Cells("Col_typPay").Value = 8
                               Screens.CallPrivate(frm, "gvAllMasterInvoice_CellEndEdit", frm.gvAllMasterInvoice, New DataGridViewCellEventArgs(13, row.Index))
-                              ' Each time the split dialog opens, 25 is paid in cash.
+                              ' Each time the split dialog opens, 10 is paid in cash and 15 by card.
                               Dim tm As New System.Windows.Forms.Timer With {.Interval = 100}
                               AddHandler tm.Tick, Sub()
                                                       Dim m = Application.OpenForms.OfType(Of Frm_MultiPayment2)().FirstOrDefault()
                                                       If m Is Nothing OrElse Not m.Visible Then Return
                                                       tm.Stop()
                                                       asked += 1
-                                                      Screens.Find(Of DataGridView)(m, "Gv_multiPayment").Rows(0).Cells("col_Value").Value = 25
+                                                      Screens.Find(Of DataGridView)(m, "Gv_multiPayment").Rows(0).Cells("col_Value").Value = 10
+                                                      Screens.Find(Of DataGridView)(m, "Gv_multiPayment").Rows(1).Cells("col_Value").Value = 15
                                                       Screens.Press(m, "btnDone")
                                                       tm.Start()
                                                   End Sub
@@ -666,7 +668,9 @@ Public Class QuaneTecFrontOfficeTests
                           End Using
                       End Sub)
         Assert.Equal(1, asked)
-        Assert.Equal(1, CInt(db.Scalar("SELECT COUNT(*) FROM MixPayment WHERE Inv_No = " & invoice)))
+        Dim paid = Function(type As Integer) CDbl(db.Scalar("SELECT SUM(Payment_Value) FROM MixPayment WHERE Payment_Type = " & type & " AND Inv_No = " & invoice))
+        Assert.Equal(2, CInt(db.Scalar("SELECT COUNT(*) FROM MixPayment WHERE Inv_No = " & invoice)))
+        Assert.Equal({10.0, 15.0}, {paid(2), paid(3)})
     End Sub
 
     ' The close cash's own screen starts at the day of the last closing: a cash sale of 54.25 made

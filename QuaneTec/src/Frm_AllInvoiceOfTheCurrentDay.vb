@@ -647,7 +647,7 @@ Public Class Frm_AllInvoiceOfTheCurrentDay
         If IsSaveOk Then
             For i = 0 To gvAllMasterInvoice.Rows.Count - 1
                 If gvAllMasterInvoice.Rows(i).Cells("Col_typPay").Value = 8 Then
-                    If POSBuissnes.Invoice.GetPayType(gvAllMasterInvoice.Rows(i).Cells("Col_InvoiceNo").Value) <> 8 Then MultiPayments(gvAllMasterInvoice.Rows(i).Cells("Col_InvoiceNo").Value, gvAllMasterInvoice.Rows(i).Cells("Col_typPay").Value)
+                    If POSBuissnes.Invoice.GetPayType(gvAllMasterInvoice.Rows(i).Cells("Col_InvoiceNo").Value) <> 8 Then MultiPayments(gvAllMasterInvoice.Rows(i).Cells("Col_InvoiceNo").Value, gvAllMasterInvoice.Rows(i).Cells("Col_typPay").Value, gvAllMasterInvoice.Rows(i).Cells("Col_InvValue").Value)
                 Else
                     CheckMulti(gvAllMasterInvoice.Rows(i).Cells("Col_InvoiceNo").Value)
                 End If
@@ -719,8 +719,9 @@ Public Class Frm_AllInvoiceOfTheCurrentDay
     End Sub
     Public Property invoiceNo() As Integer = 0
     Public Property ChangeQtyWhenUpdate() As Boolean = False
-    Private Sub MultiPayments(ByVal InvNo As Integer, ByVal PayType As Integer)
-        Dim Frm As New Frm_MultiPayment2(0, 0, 0, 0, False, -1)
+    Private Sub MultiPayments(ByVal InvNo As Integer, ByVal PayType As Integer, ByVal InvValue As Double)
+        ' The split dialog checks its parts against the invoice's value.
+        Dim Frm As New Frm_MultiPayment2(0, 0, 0, 0, False, InvValue)
         Frm.ShowDialog()
 
         ' An empty or cancelled dialog saves no split. Btn_Save still writes type 8 for the
