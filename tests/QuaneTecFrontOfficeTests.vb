@@ -694,10 +694,10 @@ Public Class QuaneTecFrontOfficeTests
         Assert.Equal(cash(0) + 54.25, cash(1), 2)
     End Sub
 
-    ' A cash sale of one item saved straight to the tables under the next invoice number, moved the
-    ' given days from today.
+    ' A cash sale of one item saved straight to the tables, numbered as its barcode (below the
+    ' printing tests' last invoices), moved the given days from today.
     Private Function CashSale(ByVal barcode As String, ByVal name As String, ByVal price As Double, ByVal days As Integer) As Integer
-        Dim invoice = CInt(db.Scalar("SELECT ISNULL(MAX(Invoice_No), 0) + 1 FROM MasterInvoice"))
+        Dim invoice = CInt(barcode)
         db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_Tax, P_Price1, P_IsActive, CompID, BranchID) VALUES (N'" & barcode & "', N'" & barcode & "', N'" & name & "', N'" & name & "', 1, " & price & ", 1, 1, 1)")
         Dim lines As New DataTable
         For Each c In {"IndexRow", "IsReplP1P2", "SalePrice", "P2", "Tax", "Barcode", "ItemName", "G_ID", "Unit_No", "Quantity", "Services", "P_Cost", "Discount", "OfferQty", "OfferPrice", "P_ID"}

@@ -251,13 +251,13 @@ Public Class QuaneTecReportsAccountsTests
         Assert.Equal(3.0, CDbl(profit), 3)
     End Sub
 
-    ' Two branches' invoice 7201 of till 1 and cashier 72, one line each, are two rows of the
+    ' Two branches' invoice 7201 of till 1 and cashier 7202, one line each, are two rows of the
     ' all-branches tax report.
     <Fact>
     Public Sub TaxReportOfAllBranchesListsEachLineOnce()
         For b = 1 To 2
-            db.Scalar("INSERT INTO Users (Users_ID, User_Full_Name, CompID, BranchID) VALUES (72, N'Cashier 72', 1, " & b & ")")
-            db.Scalar("INSERT INTO MasterInvoice (Invoice_No, point_No, Company_No, Branch_No, Cashier_No, Sell_Date, Sell_Time) VALUES (7201, 1, 1, " & b & ", 72, '2017-07-02', '2017-07-02 10:00')")
+            db.Scalar("INSERT INTO Users (Users_ID, User_Full_Name, CompID, BranchID) VALUES (7202, N'Cashier 7202', 1, " & b & ")")
+            db.Scalar("INSERT INTO MasterInvoice (Invoice_No, point_No, Company_No, Branch_No, Cashier_No, Sell_Date, Sell_Time) VALUES (7201, 1, 1, " & b & ", 7202, '2017-07-02', '2017-07-02 10:00')")
             db.Scalar("INSERT INTO SlaveInv (Inv_No, POSNo, CompID, BranchNo, Item_Barcode, Qty, Sell_Price, Tax_Per, Service_Per, Discount_Per) VALUES (7201, 1, 1, " & b & ", N'3001', 1, " & 5 * b & ", 0, 0, 0)")
         Next
         Dim dt = CType(POSDataAccess.SalesReportMakerDataAcces.printtaxreport("02/07/2017", "02/07/2017", ":", ":", -1), DataTable)
