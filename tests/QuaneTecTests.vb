@@ -103,8 +103,9 @@ Public Class QuaneTecTests
             Assert.Equal(1, search.GV_ItemInformationByName.Rows.Count)
             ' The test answers the save dialog as the user would: it types the file's name and presses Save.
             AddHandler answer.Tick, Sub()
+                                        Dim dialog = Application.OpenForms.Cast(Of Form)().SingleOrDefault(Function(f) f.Modal)
+                                        If dialog Is Nothing Then Return
                                         answer.Stop()
-                                        Dim dialog = Application.OpenForms.Cast(Of Form)().Single(Function(f) f.Modal)
                                         Dim controls = AllControls(dialog)
                                         controls.OfType(Of ComboBox)().First(Function(c) c.Text = "Mass").Text = saved
                                         controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Save").PerformClick()
