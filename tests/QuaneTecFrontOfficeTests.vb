@@ -639,38 +639,42 @@ Public Class QuaneTecFrontOfficeTests
     <Fact>
     Public Sub SavedSplitIsNotAskedForOrAddedAgain()
         Dim invoice = CashSale("9486", "Tea box", 25, 0)
-        Dim asked As Integer
-        ' The company and branch that the login sets, which the saved type is written for.
-        POSBuissnes.PrintCrystalReport.r_CompID = 1
-        POSBuissnes.PrintCrystalReport.r_BranchID = 1
-        Screens.OnSta(Sub()
-                          Using frm As New Frm_AllInvoiceOfTheCurrentDay("0")
-                              frm.Show()
-                              Dim row = frm.gvAllMasterInvoice.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CInt(r.Cells("Col_InvoiceNo").Value) = invoice)
-                              row.Cells("Col_typPay").Value = 8
-                              Screens.CallPrivate(frm, "gvAllMasterInvoice_CellEndEdit", frm.gvAllMasterInvoice, New DataGridViewCellEventArgs(13, row.Index))
-                              ' Each time the split dialog opens, 10 is paid in cash and 15 by card.
-                              Dim tm As New System.Windows.Forms.Timer With {.Interval = 100}
-                              AddHandler tm.Tick, Sub()
-                                                      Dim m = Application.OpenForms.OfType(Of Frm_MultiPayment2)().FirstOrDefault()
-                                                      If m Is Nothing OrElse Not m.Visible Then Return
-                                                      tm.Stop()
-                                                      asked += 1
-                                                      Screens.Find(Of DataGridView)(m, "Gv_multiPayment").Rows(0).Cells("col_Value").Value = 10
-                                                      Screens.Find(Of DataGridView)(m, "Gv_multiPayment").Rows(1).Cells("col_Value").Value = 15
-                                                      Screens.Press(m, "btnDone")
-                                                      tm.Start()
-                                                  End Sub
-                              tm.Start()
-                              frm.Btn_Save.PerformClick()
-                              frm.Btn_Save.PerformClick()
-                              tm.Dispose()
-                          End Using
-                      End Sub)
-        Assert.Equal(1, asked)
-        Dim paid = Function(type As Integer) CDbl(db.Scalar("SELECT SUM(Payment_Value) FROM MixPayment WHERE Payment_Type = " & type & " AND Inv_No = " & invoice))
-        Assert.Equal(2, CInt(db.Scalar("SELECT COUNT(*) FROM MixPayment WHERE Inv_No = " & invoice)))
-        Assert.Equal({10.0, 15.0}, {paid(2), paid(3)})
+        Try
+            Dim asked As Integer
+            ' The company and branch that the login sets, which the saved type is written for.
+            POSBuissnes.PrintCrystalReport.r_CompID = 1
+            POSBuissnes.PrintCrystalReport.r_BranchID = 1
+            Screens.OnSta(Sub()
+                              Using frm As New Frm_AllInvoiceOfTheCurrentDay("0")
+                                  frm.Show()
+                                  Dim row = frm.gvAllMasterInvoice.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CInt(r.Cells("Col_InvoiceNo").Value) = invoice)
+                                  row.Cells("Col_typPay").Value = 8
+                                  Screens.CallPrivate(frm, "gvAllMasterInvoice_CellEndEdit", frm.gvAllMasterInvoice, New DataGridViewCellEventArgs(13, row.Index))
+                                  ' Each time the split dialog opens, 10 is paid in cash and 15 by card.
+                                  Dim tm As New System.Windows.Forms.Timer With {.Interval = 100}
+                                  AddHandler tm.Tick, Sub()
+                                                          Dim m = Application.OpenForms.OfType(Of Frm_MultiPayment2)().FirstOrDefault()
+                                                          If m Is Nothing OrElse Not m.Visible Then Return
+                                                          tm.Stop()
+                                                          asked += 1
+                                                          Screens.Find(Of DataGridView)(m, "Gv_multiPayment").Rows(0).Cells("col_Value").Value = 10
+                                                          Screens.Find(Of DataGridView)(m, "Gv_multiPayment").Rows(1).Cells("col_Value").Value = 15
+                                                          Screens.Press(m, "btnDone")
+                                                          tm.Start()
+                                                      End Sub
+                                  tm.Start()
+                                  frm.Btn_Save.PerformClick()
+                                  frm.Btn_Save.PerformClick()
+                                  tm.Dispose()
+                              End Using
+                          End Sub)
+            Assert.Equal(1, asked)
+            Dim paid = Function(type As Integer) CDbl(db.Scalar("SELECT SUM(Payment_Value) FROM MixPayment WHERE Payment_Type = " & type & " AND Inv_No = " & invoice))
+            Assert.Equal(2, CInt(db.Scalar("SELECT COUNT(*) FROM MixPayment WHERE Inv_No = " & invoice)))
+            Assert.Equal({10.0, 15.0}, {paid(2), paid(3)})
+        Finally
+            DropSale(invoice)
+        End Try
     End Sub
 
     ' The close cash's own screen starts at the day of the last closing: a cash sale of 54.25 made
@@ -678,26 +682,30 @@ Public Class QuaneTecFrontOfficeTests
     <Fact>
     Public Sub CloseCashZReportCountsTheCashSinceTheLastClosingDay()
         Dim invoice = CashSale("9487", "Cake tin", 54.25, -1)
-        Dim spool = NewSpool()
-        Screens.OnSta(Sub()
-                          For Each start In {Date.Today, Date.Today.AddDays(-1)}
-                              Using frm As New frmReceiptCash
-                                  frm.dtpStartDate.Value = start
-                                  frm.GetCashBox()
-                                  Dim day = GetType(frmReceiptCash).Assembly.GetType("QuaneTec.variables")
-                                  frm.printZcash(day.GetField("userFdate").GetValue(Nothing), day.GetField("userTdate").GetValue(Nothing),
-                                                 day.GetField("userFtime").GetValue(Nothing), day.GetField("userTtime").GetValue(Nothing), 1, 1)
-                              End Using
-                          Next
-                      End Sub)
-        Dim cash = Directory.GetFiles(spool, "*SelesZByDayAr2*").OrderBy(Function(f) f).Select(Function(f) CDbl(Text.RegularExpressions.Regex.Match(File.ReadAllText(f), "lblCashTotal = (\S+)").Groups(1).Value)).ToArray()
-        Assert.Equal(cash(0) + 54.25, cash(1), 2)
+        Try
+            Dim spool = NewSpool()
+            Screens.OnSta(Sub()
+                              For Each start In {Date.Today, Date.Today.AddDays(-1)}
+                                  Using frm As New frmReceiptCash
+                                      frm.dtpStartDate.Value = start
+                                      frm.GetCashBox()
+                                      Dim day = GetType(frmReceiptCash).Assembly.GetType("QuaneTec.variables")
+                                      frm.printZcash(day.GetField("userFdate").GetValue(Nothing), day.GetField("userTdate").GetValue(Nothing),
+                                                     day.GetField("userFtime").GetValue(Nothing), day.GetField("userTtime").GetValue(Nothing), 1, 1)
+                                  End Using
+                              Next
+                          End Sub)
+            Dim cash = Directory.GetFiles(spool, "*SelesZByDayAr2*").OrderBy(Function(f) f).Select(Function(f) CDbl(Text.RegularExpressions.Regex.Match(File.ReadAllText(f), "lblCashTotal = (\S+)").Groups(1).Value)).ToArray()
+            Assert.Equal(cash(0) + 54.25, cash(1), 2)
+        Finally
+            DropSale(invoice)
+        End Try
     End Sub
 
-    ' A cash sale of one item saved straight to the tables, numbered as its barcode (below the
-    ' printing tests' last invoices), moved the given days from today.
+    ' A cash sale of one item saved straight to the tables under the next invoice number, moved the
+    ' given days from today.
     Private Function CashSale(ByVal barcode As String, ByVal name As String, ByVal price As Double, ByVal days As Integer) As Integer
-        Dim invoice = CInt(barcode)
+        Dim invoice = CInt(db.Scalar("SELECT ISNULL(MAX(Invoice_No), 0) + 1 FROM MasterInvoice"))
         db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_Tax, P_Price1, P_IsActive, CompID, BranchID) VALUES (N'" & barcode & "', N'" & barcode & "', N'" & name & "', N'" & name & "', 1, " & price & ", 1, 1, 1)")
         Dim lines As New DataTable
         For Each c In {"IndexRow", "IsReplP1P2", "SalePrice", "P2", "Tax", "Barcode", "ItemName", "G_ID", "Unit_No", "Quantity", "Services", "P_Cost", "Discount", "OfferQty", "OfferPrice", "P_ID"}
@@ -709,6 +717,14 @@ Public Class QuaneTecFrontOfficeTests
         db.Scalar("UPDATE MasterInvoice SET Sell_Date = CAST(DATEADD(day, " & days & ", GETDATE()) AS date), Sell_Time = DATEADD(day, " & days & ", GETDATE()) WHERE Invoice_No = " & invoice)
         Return invoice
     End Function
+
+    ' Takes a CashSale out again, so that the next sale and the printing tests' last invoice are
+    ' as they were.
+    Private Sub DropSale(ByVal invoice As Integer)
+        db.Scalar("DELETE FROM MixPayment WHERE Inv_No = " & invoice)
+        db.Scalar("DELETE FROM SlaveInv WHERE Inv_No = " & invoice)
+        db.Scalar("DELETE FROM MasterInvoice WHERE Invoice_No = " & invoice)
+    End Sub
 
     ' The close cash's drawer total, as the sales screen reads it before closing.
     Private Shared Function CashBox(ByVal frm As frmFrontOffice) As Double
