@@ -149,4 +149,17 @@ Public Class POSDataAccessTests
         End Try
     End Sub
 
+    ' Screen settings that are not saved reach the caller as an error, not as Nothing (find 80).
+    <Fact>
+    Public Sub UnsavedScreenSettingsAreNoSilentNothing()
+        Dim folder = Directory.CreateDirectory(Path.Combine(fx.Folder, "down")).FullName
+        File.WriteAllText(Path.Combine(folder, "CS.txt"), SharedModule.Encrypt("Data Source=127.0.0.1,1;Initial Catalog=POS;User Id=sa;Password=pos;Connect Timeout=2;"))
+        Try
+            Directory.SetCurrentDirectory(folder)
+            Assert.ThrowsAny(Of Exception)(Function() POSBuissnes.ScrrensSettings.UpdateScrrensSettings("1", "Screen 1", "0", "0", "1", "0", "0", "0"))
+        Finally
+            Directory.SetCurrentDirectory(fx.Folder)
+        End Try
+    End Sub
+
 End Class

@@ -18,8 +18,8 @@ Public Class ScrrensSettingsDA
         Return dt
     End Function
     ''' <summary>
-    ''' Exceptions are caught and ignored, and the result is always Nothing, so callers cannot tell
-    ''' whether a row changed. An unknown ScreenNo updates nothing.
+    ''' An update that fails reaches the caller as its exception; the result is always Nothing. An
+    ''' unknown ScreenNo updates nothing.
     ''' </summary>
     Public Shared Function UpdateScrrensSettings(ScreenNo As String, ScreenDesc As String, ScreenX As String, ScreenY As String, ScreenActive As String, MoveNext As String, MovePrev As String, Position5 As String)
         Dim myConnection As New SqlConnection(ConStr(False))
@@ -41,6 +41,7 @@ Public Class ScrrensSettingsDA
             myConnection.Open()
             myCommand.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         Finally
             If myConnection.State = ConnectionState.Open Then myConnection.Close()
         End Try
