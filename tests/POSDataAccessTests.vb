@@ -162,4 +162,14 @@ Public Class POSDataAccessTests
         End Try
     End Sub
 
+    ' A script's name holding the letters GO, such as CATEGORY, stays whole in its batch (find 92).
+    <Fact>
+    Public Sub ScriptNameHoldingGoStaysInItsBatch()
+        Dim script = Path.Combine(fx.Folder, "go92.sql")
+        File.WriteAllText(script, "CREATE TABLE CATEGORY92 (ID int)" & vbCrLf & "GO" & vbCrLf & "INSERT INTO CATEGORY92 (ID) VALUES (92)" & vbCrLf & "GO" & vbCrLf)
+        BranchsData.ExecuteQuery(fx.Server, "pos", fx.Name, script)
+        Assert.Equal(92, CInt(fx.Scalar("SELECT ID FROM CATEGORY92")))
+        fx.Scalar("DROP TABLE CATEGORY92")
+    End Sub
+
 End Class

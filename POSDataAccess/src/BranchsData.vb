@@ -637,10 +637,10 @@ Public Class BranchsData
 
         Try
             Dim sqlScript As String = System.IO.File.ReadAllText(filePath)
-            ' Splits on every occurrence of the exact text "GO", not only on separator lines. The
-            ' split is case-sensitive, and RemoveEmptyEntries drops empty pieces, such as the one
-            ' after a trailing GO.
-            Dim batches As String() = sqlScript.Split(New String() {"GO"}, StringSplitOptions.RemoveEmptyEntries)
+            ' Splits on separator lines, each holding GO alone (case-sensitive), so a GO inside a
+            ' name such as CATEGORY stays in its batch; empty pieces, such as the one after a
+            ' trailing GO, are dropped.
+            Dim batches As String() = System.Text.RegularExpressions.Regex.Split(sqlScript, "^\s*GO\s*$", System.Text.RegularExpressions.RegexOptions.Multiline).Where(Function(b) b.Trim() <> "").ToArray()
 
             Dim sucessCode As Boolean = False
             ' Create a StreamWriter for writing output to a log file
