@@ -172,4 +172,13 @@ Public Class POSDataAccessTests
         fx.Scalar("DROP TABLE CATEGORY92")
     End Sub
 
+    ' Deleting one table's order leaves another table's order of the same number (find 94).
+    <Fact>
+    Public Sub DeletedTableOrderLeavesAnotherTablesOrderOfItsNumber()
+        fx.Scalar("INSERT INTO TempSlaveTable (Table_No, Order_No, Item_Barcode) VALUES (9401, 1, N'9401'), (9402, 1, N'9402')")
+        InvoiceDataAcces.DeleteOrders(9401, 1)
+        Assert.Equal("9402", fx.Scalar("SELECT Item_Barcode FROM TempSlaveTable WHERE Table_No IN (9401, 9402)"))
+        InvoiceDataAcces.DeleteTempTableOrders(9402)
+    End Sub
+
 End Class

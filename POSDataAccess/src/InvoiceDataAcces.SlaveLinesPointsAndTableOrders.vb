@@ -362,15 +362,17 @@ Partial Public Class InvoiceDataAcces
         End Try
     End Sub
     ''' <summary>
-    ''' Deletes by Order_No alone, so a matching order number on any table is removed.
+    ''' Deletes the table's order of that number; order numbers start again at 1 on each table
+    ''' (GetMaxOrderNo), so another table's order of the same number stays.
     ''' </summary>
-    Public Shared Sub DeleteOrders(OrderNo As Integer)
+    Public Shared Sub DeleteOrders(TabelNumber As Integer, OrderNo As Integer)
         Dim con As New SqlConnection(SharedModule.ConStr)
         Dim cmd As New SqlCommand
         cmd = New SqlCommand
 
         cmd.Connection = con
-        cmd.CommandText = "DELETE FROM TempSlaveTable WHERE     (Order_No = @Order_No)"
+        cmd.CommandText = "DELETE FROM TempSlaveTable WHERE (Table_No = @Table_No) AND (Order_No = @Order_No)"
+        cmd.Parameters.AddWithValue("@Table_No", TabelNumber)
         cmd.Parameters.AddWithValue("@Order_No", OrderNo)
 
         If con.State = ConnectionState.Open Then con.Close()
