@@ -172,6 +172,45 @@ Public Class ReportPrintingTests
         Assert.Contains("Shish", File.ReadAllText(Directory.GetFiles(spool).Single()))
     End Sub
 
+    ' With one slip per kitchen printer, the maintenance slip of a new hold goes to the printer that
+    ' its group is routed to, not to the configured hold printer (PrintHoldMaintenanceCrystalReport).
+    <Fact>
+    Public Sub MaintenanceHoldSlipGoesToItsKitchenPrinter()
+        fx.Scalar("INSERT INTO SubCategories (Sub_Cat_ID, Sub_Cat_ADesc, Sub_Cat_EDesc, Sub_Cat_Printer, CompID, BranchID) VALUES (6481, N'Bay', N'Bay', N'POS', 1, 1)")
+        fx.Scalar("INSERT INTO SlaveTable (Table_No, Ptoducts_Desc, Sub_Cat_ID, Qty, CompID, BranchID) VALUES (6481, N'Brake pads', 6481, 1, 1, 1)")
+        Dim lines As New DataTable
+        For Each c In {"ItemName", "Quantity", "QtyInHold", "NumberOfPrint", "IndexRow", "SalePrice", "Barcode", "G_ID", "Unit_No", "Services", "P_Cost", "Discount", "Tax", "Price_Type", "P_ID", "OldHoldNumber", "isFamilyCombo"}
+            lines.Columns.Add(c, GetType(Object))
+        Next
+        lines.Rows.Add("Brake pads", 1, DBNull.Value, DBNull.Value, 0, 30, "6481", 6481, 1, 0, 1, 0, 0, 1, 6481, 0, False)
+        Dim ids As New DataTable
+        fx.InFolder(Sub()
+                        Using da As New SqlDataAdapter("SELECT ID FROM SettingsProgram WHERE PointNumber = 1 AND CompID = 1 AND BranchID = 1 ORDER BY ID", POSDataAccess.SharedModule.ConStr(False))
+                            da.Fill(ids)
+                        End Using
+                    End Sub)
+        Dim setting = "UPDATE SettingsProgram SET Status = N'{1}' WHERE ID = {0}"
+        Dim was = {fx.Scalar("SELECT Status FROM SettingsProgram WHERE ID = " & ids.Rows(211)(0).ToString), fx.Scalar("SELECT Status FROM SettingsProgram WHERE ID = " & ids.Rows(215)(0).ToString)}
+        Dim kind = GetType(PrintCrystalReport).Assembly.GetType("POSBuissnes.SharedModule").GetProperty("PrintTypeOfKitchenPrinterName")
+        Dim wasKind = kind.GetValue(Nothing), spool = NewSpool()
+        Try
+            fx.Scalar(String.Format(setting, ids.Rows(211)(0), 1))
+            fx.Scalar(String.Format(setting, ids.Rows(215)(0), "Counter"))
+            kind.SetValue(Nothing, 0)
+            fx.InFolder(Sub() PrintCrystalReport.PrintHoldMaintenanceCrystalReport(lines, 6481, "", 1, "T", 0, 0, 1, 1))
+        Finally
+            kind.SetValue(Nothing, wasKind)
+            fx.Scalar(String.Format(setting, ids.Rows(211)(0), was(0)))
+            fx.Scalar(String.Format(setting, ids.Rows(215)(0), was(1)))
+            fx.Scalar("DELETE FROM SlaveTable WHERE Table_No = 6481")
+            fx.Scalar("DELETE FROM TempSlaveTable WHERE Table_No = 6481")
+            fx.Scalar("DELETE FROM SubCategories WHERE Sub_Cat_ID = 6481")
+        End Try
+        Dim slip = File.ReadAllText(Directory.GetFiles(spool).Single())
+        Assert.Contains("Brake pads", slip)
+        Assert.Contains("Printer: POS" & Environment.NewLine, slip)
+    End Sub
+
     ' With the order split by printer, the auto-repair slip of each sub-category printer, the
     ' second one too, takes the auto-repair layout (PrintTheLastInvoiceAutoRepair1111).
     <Fact>

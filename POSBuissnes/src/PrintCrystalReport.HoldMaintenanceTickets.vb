@@ -325,12 +325,10 @@ Partial Public Class PrintCrystalReport
                             End If
 
 
-                            ' The configured printer is tried first for every row of
-                            ' dtAllPrinters. When it is accepted, every slip in this loop goes to
-                            ' that one printer. The row's own printer is used only when this
-                            ' assignment throws.
+                            ' Each slip goes to the printer of its row of dtAllPrinters. When that
+                            ' name is refused, a printer whose name contains it is looked for.
                             Try
-                                Reports.PrintOptions.PrinterName = RepHoldOrderPrinterName
+                                Reports.PrintOptions.PrinterName = dtAllPrinters.Rows(i1).Item("PrinterNameTex")
                             Catch ex As Exception
                                 Dim RowPrinterFound As Boolean = False
                                 Try
@@ -548,11 +546,11 @@ Partial Public Class PrintCrystalReport
                                 Reports.SetParameterValue("CaptionType", LetterInTheHoldBuissnes)
                             End If
 
-                            ' This loop has only one fallback, the row's own printer. The
-                            ' invoice-printer search from the main-order loop is not repeated
+                            ' When the row's printer is refused, only its own name is searched.
+                            ' The invoice-printer search from the main-order loop is not repeated
                             ' here.
                             Try
-                                Reports.PrintOptions.PrinterName = RepHoldOrderPrinterName
+                                Reports.PrintOptions.PrinterName = dtAllPrinters.Rows(i1).Item("PrinterNameTex")
                             Catch ex As Exception
                                 Try
                                     Dim PrinterName As String = dtAllPrinters.Rows(i1).Item("PrinterNameTex")
@@ -728,9 +726,9 @@ Partial Public Class PrintCrystalReport
 
 
                             ' The printer is set twice in this loop. This first pass falls back to
-                            ' PrintHoldPrinterName. The second pass falls back to the row's own
-                            ' printer and overwrites on a match, so the row's printer wins when
-                            ' both searches find one.
+                            ' PrintHoldPrinterName. The second pass sets the row's own printer, or
+                            ' searches for it when refused and overwrites on a match, so the row's
+                            ' printer wins.
                             Try
                                 Reports.PrintOptions.PrinterName = RepHoldOrderPrinterName
                             Catch ex As Exception
@@ -767,7 +765,7 @@ Partial Public Class PrintCrystalReport
 
 
                             Try
-                                Reports.PrintOptions.PrinterName = RepHoldOrderPrinterName
+                                Reports.PrintOptions.PrinterName = dtAllPrinters.Rows(i1).Item("PrinterNameTex")
                             Catch ex As Exception
                                 Try
                                     Dim PrinterName As String = dtAllPrinters.Rows(i1).Item("PrinterNameTex")
