@@ -506,7 +506,7 @@ Partial Public Class PrintCrystalReport
                                 Try
                                     Dim ps1 As New Management.ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & Replace(Replace(PrintHoldPrinterName, "\", "\\"), "'", "\'") & "%'")
                                     For Each p As Management.ManagementObject In ps1.Get
-                                        rptInvoice.PrintOptions.PrinterName = p("name")
+                                        rptInvoice_1.PrintOptions.PrinterName = p("name")
                                     Next
                                 Catch ex2 As Exception
                                 End Try

@@ -681,7 +681,7 @@ Partial Public Class PrintCrystalReport
                                     Dim search As New ManagementObjectSearcher("Select * from Win32_Printer where name like '%" & PrintHoldPrinterName & "%'")
                                     Dim mycol As ManagementObjectCollection = search.Get()
                                     For Each queryObj As ManagementObject In mycol
-                                        doc1.PrintOptions.PrinterName = queryObj("name")
+                                        docForPrinter.PrintOptions.PrinterName = queryObj("name")
                                     Next
 
                                 Catch exc As Exception
