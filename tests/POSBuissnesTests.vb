@@ -227,6 +227,19 @@ Public Class POSBuissnesTests
     End Sub
 
 
+    ' A return whose header is not saved (its reference invoice number is no number) writes none of
+    ' its lines, which the next return, taking the same number, would otherwise carry.
+    <Fact>
+    Public Sub ReturnWhoseHeaderIsNotSavedWritesNoLines()
+        Dim no As Integer
+        Try
+            fx.InFolder(Sub() Assert.False(ReturnsProduct.AddNew_SalveInv(no, Lines({"4201", "Tea", 1, 5}), 1, 1, 1, 1, 1, "A7", 1, 1, 0)))
+            Assert.Equal(0, CInt(fx.Scalar("SELECT COUNT(*) FROM SlaveReturnsProduct WHERE Slave_No = " & no)))
+        Finally
+            Exec("DELETE FROM SlaveReturnsProduct WHERE Item_Barcode = N'4201'")
+        End Try
+    End Sub
+
     ' The automated deletion of the hold tables takes the program's branch's holds from 1000 on.
     <Fact>
     Public Sub AutomatedHoldDeletionTakesTheProgramsBranchsHolds()

@@ -54,7 +54,7 @@ Public Class ReturnsProduct
                     Next
                 End If
             Else
-                ReturnsProductDataAcces.AddNew_SlaveReturnsProduct(Inv_No, dtInformation.Rows(j)("Barcode"), dtInformation.Rows(j)("ItemName"), dtInformation.Rows(j)("G_ID"), dtInformation.Rows(j)("Unit_No"), dtInformation.Rows(j)("Quantity"), dtInformation.Rows(j)("Services"), dtInformation.Rows(j)("P_Cost"), dtInformation.Rows(j)("Discount"), dtInformation.Rows(j)("Tax"), True, dtInformation.Rows(j)("SalePrice"), Line, ipoint_No, iBranch_No, dtInformation.Rows(j)("OfferPrice"), dtInformation.Rows(j)("OfferQty"))
+                Exit For
             End If
         Next
         ' The caller's table is emptied even when a save failed.
@@ -104,8 +104,8 @@ Public Class ReturnsProduct
             Line = dtInformation.Rows(j)("IndexRow")
             ' Rows without this flag are skipped for saving, component stock and the refund total.
             If dtInformation.Rows(j)("IsReplP1P2") = True Then
-                ' After the first failed save, later lines are still written, but their results no
-                ' longer change IsOK and their component stock is not raised.
+                ' A failed header or line save ends the loop, so no line is written under a
+                ' return that was not saved.
                 If IsOK = True Then
                     IsOK = ReturnsProductDataAcces.AddNew_SlaveReturnsProduct(Inv_No, dtInformation.Rows(j)("Barcode"), dtInformation.Rows(j)("ItemName"), dtInformation.Rows(j)("G_ID"), dtInformation.Rows(j)("Unit_No"), dtInformation.Rows(j)("Quantity"), dtInformation.Rows(j)("Services"), dtInformation.Rows(j)("P_Cost"), dtInformation.Rows(j)("Discount"), dtInformation.Rows(j)("Tax"), True, dtInformation.Rows(j)("SalePrice"), Line, ipoint_No, iBranch_No, dtInformation.Rows(j)("OfferPrice"), dtInformation.Rows(j)("OfferQty"))
                     dtSubMaterial.Rows.Clear()
@@ -116,7 +116,7 @@ Public Class ReturnsProduct
                         Next
                     End If
                 Else
-                    ReturnsProductDataAcces.AddNew_SlaveReturnsProduct(Inv_No, dtInformation.Rows(j)("Barcode"), dtInformation.Rows(j)("ItemName"), dtInformation.Rows(j)("G_ID"), dtInformation.Rows(j)("Unit_No"), dtInformation.Rows(j)("Quantity"), dtInformation.Rows(j)("Services"), dtInformation.Rows(j)("P_Cost"), dtInformation.Rows(j)("Discount"), dtInformation.Rows(j)("Tax"), True, dtInformation.Rows(j)("SalePrice"), Line, ipoint_No, iBranch_No, dtInformation.Rows(j)("OfferPrice"), dtInformation.Rows(j)("OfferQty"))
+                    Exit For
                 End If
                 ' Refund adds up only flagged rows and is added to the caller's running value,
                 ' never reset here. Example: Quantity 2, SalePrice 10, Services 0.1, Discount 0.2,
