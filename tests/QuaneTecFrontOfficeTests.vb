@@ -702,6 +702,33 @@ Public Class QuaneTecFrontOfficeTests
         End Try
     End Sub
 
+    ' Logged in to company 3, which counts its prices without tax where company 1 counts them with
+    ' tax (or the other way round), the day's invoices are shown by date and then all again: the
+    ' reprints' include-tax flag stays company 3's.
+    <Fact>
+    Public Sub AllInvoicesAgainKeepTheLoggedInCompanysTaxFlag()
+        Dim own = Not CBool(db.Scalar("SELECT ISNULL(Comp_UnderTax, 0) FROM Company_Informations WHERE Comp_ID = 1"))
+        db.Scalar("INSERT INTO Company_Informations (Comp_ID, Comp_AName, Comp_EName, Comp_UnderTax) VALUES (3, N'Third', N'Third', " & If(own, 1, 0) & ")")
+        db.Scalar("INSERT INTO SettingsProgram (PointNumber, ID, Description, Status, Password, CompID, BranchID) SELECT PointNumber, ID, Description, Status, Password, 3, BranchID FROM SettingsProgram WHERE CompID = 1")
+        Dim before = QuaneTec.variables.CompID, flag As Boolean = Not own
+        QuaneTec.variables.CompID = 3
+        Try
+            Screens.OnSta(Sub()
+                              Using frm As New Frm_AllInvoiceOfTheCurrentDay("0")
+                                  frm.Show()
+                                  frm.CB_DateInv.Checked = True
+                                  frm.CB_DateInv.Checked = False
+                                  flag = CBool(GetType(Frm_AllInvoiceOfTheCurrentDay).GetField("CompanyIncludeTax", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(frm))
+                              End Using
+                          End Sub)
+        Finally
+            QuaneTec.variables.CompID = before
+            db.Scalar("DELETE FROM SettingsProgram WHERE CompID = 3")
+            db.Scalar("DELETE FROM Company_Informations WHERE Comp_ID = 3")
+        End Try
+        Assert.Equal(own, flag)
+    End Sub
+
     ' A cash sale of one item saved straight to the tables under the next invoice number, moved the
     ' given days from today.
     Private Function CashSale(ByVal barcode As String, ByVal name As String, ByVal price As Double, ByVal days As Integer) As Integer

@@ -521,7 +521,7 @@ Public Class Frm_AllInvoiceOfTheCurrentDay
             DateTimePicker1.Enabled = False
             DateTimePicker2.Enabled = False
 
-            Dim dsCompany As DataSet = Company.GetCompanyInformations_ByID(1)
+            Dim dsCompany As DataSet = Company.GetCompanyInformations_ByID(CompID)
             If dsCompany.Tables(0).Rows.Count > 0 Then
                 CompanyIncludeTax = CBool(dsCompany.Tables(0).Rows(0)(10).ToString)
             End If
