@@ -10,8 +10,8 @@ Imports System.DirectoryServices
 ''' </summary>
 Public Class frm_SearchAboutItemByPartOfName
     ''' <summary>
-    ''' The grid's DataSource. The selection handlers read the barcode from column index 1 of this
-    ''' table, not from a grid column, using the grid row index.
+    ''' The grid's DataSource. The selection handlers read the barcode from column index 1 of the
+    ''' grid row's bound row of this table, not from a grid column.
     ''' </summary>
     Dim dtAllItemInformationByName As New DataTable
     ''' <summary>
@@ -133,7 +133,7 @@ Public Class frm_SearchAboutItemByPartOfName
                         Try
                             ' If this fails, sBarcode keeps its previous value and the form still
                             ' closes with isDoneAndSave True.
-                            sBarcode = dtAllItemInformationByName.Rows.Item(SelectedRowIndex).Item(1)
+                            sBarcode = CType(GV_ItemInformationByName.Rows(SelectedRowIndex).DataBoundItem, DataRowView).Row.Item(1)
                         Catch ex As Exception
 
                         End Try
@@ -157,7 +157,7 @@ Public Class frm_SearchAboutItemByPartOfName
         If SelectedRowIndex <> -1 Then
             ' This relies on the CellClick that precedes the double click having set
             ' SelectedRowIndex.
-            sBarcode = dtAllItemInformationByName.Rows.Item(SelectedRowIndex).Item(1)
+            sBarcode = CType(GV_ItemInformationByName.Rows(SelectedRowIndex).DataBoundItem, DataRowView).Row.Item(1)
             isDoneAndSave = True
             UnVisibleKeyBoard()
             Me.Close()
@@ -510,7 +510,7 @@ Public Class frm_SearchAboutItemByPartOfName
         If e.KeyData = Keys.Enter And GV_ItemInformationByName.Rows.Count > 0 Then
             e.SuppressKeyPress = True
             SelectedRowIndex = Me.GV_ItemInformationByName.CurrentRow.Index
-            sBarcode = dtAllItemInformationByName.Rows.Item(SelectedRowIndex).Item(1)
+            sBarcode = CType(GV_ItemInformationByName.Rows(SelectedRowIndex).DataBoundItem, DataRowView).Row.Item(1)
             isDoneAndSave = True
             Me.Close()
         End If
