@@ -249,7 +249,7 @@ Public Class frm_SearchAboutItemByPartOfName
 
         Dim CurrencyInfo() As String
 
-        Dim dt1 As DataSet = POSBuissnes.Company.GetCompanyInformations_ByID(1)
+        Dim dt1 As DataSet = POSBuissnes.Company.GetCompanyInformations_ByID(CompID)
         If dt1.Tables(0).Rows.Count > 0 Then
             ' Column 10 holds a Boolean written as text. CBool of an empty string (a DBNull value)
             ' throws.
