@@ -78,7 +78,7 @@ Partial Public Class frmFrontOffice
                         Dim bdelet As Boolean = False
                         For j As Integer = 0 To dtAnti.Rows.Count - 1
                             If dtAnti.Rows.Count > 0 Then
-                                If dtAnti.Rows(j)("ProdectID") = nformationOFOrdersGV.Rows(i).Cells("P_IDGV").Value Then
+                                If dtAnti.Rows(j)("P_Barcode") = Me.tbBarCode.Text Then
                                     MsgBox("(" & ChangeMessages("ThisItemConflictWithOtherItem") & "(" & Me.nformationOFOrdersGV.Rows(i).Cells("Col_Column1").Value)
                                     bIsAnti = True
                                     Exit For
