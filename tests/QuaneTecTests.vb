@@ -148,20 +148,20 @@ Public Class QuaneTecTests
         Assert.Equal(7.0, CDbl(qty))
     End Sub
 
-    ' Two items found by the search, the grid sorted by its barcode header from the highest: the
+    ' Two items found by the search, the grid sorted by its quantity header from the lowest: the
     ' item double-clicked in the first row is the one taken.
     <Fact>
     Public Sub SortedItemSearchTakesTheDoubleClickedItem()
         db.Scalar("INSERT INTO MainCategories (Cat_ID, Cat_ADesc, Cat_EDesc, CompID, BranchID) VALUES (873, N'Seeds', N'Seeds', 1, 1)")
         db.Scalar("INSERT INTO SubCategories (Sub_Cat_ID, Sub_Cat_ADesc, Sub_Cat_EDesc, Cat_No, CompID, BranchID) VALUES (874, N'Cumin', N'Cumin', 873, 1, 1)")
-        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_SubCat_No, P_Cat_No, P_Unit_No, P_Tax, P_Price1, P_Cost, P_Current_Qnty, P_IsActive, CompID, BranchID) VALUES (N'8731', N'8731', N'Cumin seed', N'Cumin seed', 874, 873, 1, 1, 3, 1, 5, 1, 1, 1), (N'8732', N'8732', N'Cumin ground', N'Cumin ground', 874, 873, 1, 1, 4, 1, 5, 1, 1, 1)")
+        db.Scalar("INSERT INTO Products (P_ID, P_Barcode, P_ADesc, P_EDesc, P_SubCat_No, P_Cat_No, P_Unit_No, P_Tax, P_Price1, P_Cost, P_Current_Qnty, P_IsActive, CompID, BranchID) VALUES (N'8731', N'8731', N'Cumin seed', N'Cumin seed', 874, 873, 1, 1, 3, 1, 5, 1, 1, 1), (N'8732', N'8732', N'Cumin ground', N'Cumin ground', 874, 873, 1, 1, 4, 1, 2, 1, 1, 1)")
         File.WriteAllText(Path.Combine(db.Folder, "pos.txt"), "1")
         Dim shown As String = Nothing, taken As String = Nothing
         Screens.OnSta(Sub()
                           Using search As New frm_SearchAboutItemByPartOfName("Cumin", False, 1)
                               search.Show()
                               Dim grid = search.GV_ItemInformationByName
-                              grid.Sort(grid.Columns("Col_Barcode"), System.ComponentModel.ListSortDirection.Descending)
+                              grid.Sort(grid.Columns("Col_CurrentQnty"), System.ComponentModel.ListSortDirection.Ascending)
                               shown = CStr(grid.Rows(0).Cells("Col_Barcode").Value)
                               Screens.CallPrivate(search, "gv_ItemInformationByName_CellClick", grid, New DataGridViewCellEventArgs(0, 0))
                               Screens.CallPrivate(search, "gv_ItemInformationByName_CellDoubleClick", grid, New DataGridViewCellEventArgs(0, 0))
