@@ -266,6 +266,36 @@ Public Class QuaneTecMenuScreensTests
         Assert.Equal(4.5, price)
     End Sub
 
+    ' An item of two flavour layers (the first of one to two flavours): a flavour checked in the
+    ' second layer stays checked when a second flavour brings the first layer to its maximum.
+    <Fact>
+    Public Sub NextLayersFlavourStaysCheckedWhenTheLayerReachesItsMaximum()
+        Item("8484", "Pizza 84", 0, 6)
+        For Each f In {"8411, 1, N'Cheese 84'", "8412, 1, N'Olives 84'", "8421, 2, N'Cola 84'"}
+            Dim v = f.Split(","c)
+            db.Scalar("INSERT INTO Flavors (F_ID, P_ID, F_Layer, F_ADesc, F_EDesc, F_Price, F_IsActive, F_IsVisible, RequiredFlavor, MaximumFlavor, CompID, BranchID) " &
+                      "VALUES (" & v(0) & ", N'8484'," & v(1) & "," & v(2) & "," & v(2) & ", 0, 1, 1, 1, 2, 1, 1)")
+        Next
+        Dim stillChecked As Boolean
+        Try
+            OnSta(Sub()
+                      modGame.nProductID = "8484"
+                      Using frm As New frm_Flavors()
+                          frm.Show()
+                          Dim flavour = Function(name As String) Descendants(frm.flpFlavors).OfType(Of CheckBox)().Single(Function(c) c.Text = name)
+                          flavour("Cheese 84").Checked = True
+                          flavour("Cola 84").Checked = True
+                          flavour("Olives 84").Checked = True
+                          stillChecked = flavour("Cola 84").Checked
+                      End Using
+                  End Sub)
+        Finally
+            db.Scalar("DELETE FROM Flavors WHERE P_ID = N'8484'")
+            db.Scalar("DELETE FROM Products WHERE P_ID = N'8484'")
+        End Try
+        Assert.True(stillChecked)
+    End Sub
+
     Private Function Descendants(ByVal c As Control) As IEnumerable(Of Control)
         Return c.Controls.Cast(Of Control)().SelectMany(Function(k) {k}.Concat(Descendants(k)))
     End Function

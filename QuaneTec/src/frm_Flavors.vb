@@ -464,10 +464,10 @@ Public Class frm_Flavors
             End If
         Next
 
-        ' Reaching the maximum opens the next layer. CreateFlavorsNewByLevel replaces an existing
-        ' panel with that number, so each time this fires, checks already made in layer+1 are
-        ' lost. When maxQty is -1 or 0 (an empty txtMaximum), any total passes this test.
-        If totalChecked >= maxQty Then
+        ' Reaching the maximum opens the next layer, once: CreateFlavorsNewByLevel replaces an
+        ' existing panel with that number, so a layer+1 already on screen is left with its checks.
+        ' When maxQty is -1 or 0 (an empty txtMaximum), any total passes the first test.
+        If totalChecked >= maxQty AndAlso Not flpFlavors.Controls.ContainsKey($"flpFlavor{layer + 1}") Then
             CreateFlavorsNewByLevel(layer + 1)
         End If
     End Sub
