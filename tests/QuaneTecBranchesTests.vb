@@ -224,4 +224,27 @@ Public Class QuaneTecBranchesTests
                       End Sub)
         Assert.Equal("Sami", AtBranch("SELECT User_Full_Name FROM Users WHERE Users_ID = 2842"))
     End Sub
+    ' The branches' update with gift vouchers ticked brings the head office's gift voucher to
+    ' branch 2.
+    <Fact>
+    Public Sub BranchUpdateWithGiftVouchersBringsTheGiftVouchers()
+        db.Scalar("INSERT INTO Gift_Voucher (Gift_ID, Gift_Barcode, Owner, Gift_Value, CurrentValue, Create_Date, CompID, BranchID) VALUES (2843, N'284300', N'Huda', 25, 25, '2024-01-02', 1, 1)")
+        Try
+            Screens.OnSta(Sub()
+                              Using frm As New frm_BranchesUpdate
+                                  frm.Show()
+                                  frm.CB_UpdateGiftVoucher.Checked = True
+                                  frm.GV_TransferVouchers.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("Col_BranchNo").Value) = "2").Cells("chkCol").Value = True
+                                  frm.Btn_Update.PerformClick()
+                                  Dim until = Date.Now.AddSeconds(60)
+                                  While frm.BackgroundWorker1.IsBusy AndAlso Date.Now < until
+                                      Application.DoEvents()
+                                  End While
+                              End Using
+                          End Sub)
+        Finally
+            db.Scalar("DELETE FROM Gift_Voucher WHERE Gift_ID = 2843")
+        End Try
+        Assert.Equal("Huda", AtBranch("SELECT Owner FROM Gift_Voucher WHERE Gift_ID = 2843"))
+    End Sub
 End Class
