@@ -72,7 +72,7 @@ Public Class QuaneTecCustomerJobsTests
     End Sub
 
     ' A rental customer chosen on the rental screen shows his instalments, and the one chosen is
-    ' paid by the receipt voucher that the screen opens.
+    ' paid by the receipt voucher that the screen opens, received from him.
     <Fact>
     Public Sub RentalInstalmentIsPaid()
         db.Scalar("INSERT INTO Customers (Cust_ID, Cust_Grp_No, Cust_Name, Cust_Phone, Cust_Address, CompID, BranchID) VALUES (703, 2, N'Tenant 703', N'0797030703', N'', 1, 1)")
@@ -92,6 +92,7 @@ Public Class QuaneTecCustomerJobsTests
                   End Using
               End Sub)
         Assert.Equal(1, CInt(db.Scalar("SELECT COUNT(*) FROM RentalCustomer WHERE No = 703 AND P_statuse = 1")))
+        Assert.Equal(1, CInt(db.Scalar("SELECT COUNT(*) FROM Receipt_Vouchers WHERE Receipt_From = 703")))
     End Sub
 
     ' Save pressed on a tenant of four yearly instalments of 300, the first paid, keeps the paid one
