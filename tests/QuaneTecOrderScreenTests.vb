@@ -111,4 +111,37 @@ Public Class QuaneTecOrderScreenTests
                           screen.Close()
                       End Sub)
     End Sub
+
+    ' Order screen 3 keeps a takeaway invoice and a held table that carry the same number apart:
+    ' each, sent as the sales screen sends it (DealingWithScreenTransactions), gets its own panel
+    ' with its own items.
+    <Fact>
+    Public Sub OrderScreen3KeepsAnInvoiceAndATableOfTheSameNumberApart()
+        db.Scalar("INSERT INTO SlaveInv (Inv_No, POSNo, BranchNo, Item_Barcode, Unit_Price, Sell_Price, Qty, Ptoducts_Desc, Sub_Cat_ID, IndexRow, CompID) VALUES (9587, 1, 1, N'9301', 4, 4, 2, N'Falafel', 93, 1, 1)")
+        db.Scalar("INSERT INTO SlaveTable (Table_No, Item_Barcode, Ptoducts_Desc, Qty, IndexRow, Sell_Time) VALUES (9587, N'8801', N'Shawarma', 1, 1, SYSDATETIME())")
+        ' A day old, so that they come before other open orders in the screen's first five.
+        ScreenTransactions.Insert_ScreenTransaction(1, A_SharedClass.enOrderStatus.InProcess.ToString, Date.Now.AddDays(-1), 9587, 0, 1, 1, 1, "")
+        ScreenTransactions.Insert_ScreenTransaction(1, A_SharedClass.enOrderStatus.InProcess.ToString, Date.Now.AddDays(-1).AddSeconds(1), 0, 9587, 1, 1, 1, "")
+        Try
+            Screens.OnSta(Sub()
+                              Using screen As New frm_OrderSecreen3
+                                  screen.Show()
+                                  ' The visible panels' items, one text per panel.
+                                  Dim shown = Function() screen.tableLayout.Controls.OfType(Of Panel)().Where(Function(p) p.Visible).
+                                                  Select(Function(p) String.Join(",", p.Controls.OfType(Of DataGridView)().Single().Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value)))).
+                                                  Where(Function(t) t.Contains("Falafel") OrElse t.Contains("Shawarma")).OrderBy(Function(t) t).ToArray()
+                                  Dim until = Date.Now.AddSeconds(20)
+                                  While shown().Length < 2 AndAlso Date.Now < until
+                                      Application.DoEvents()
+                                      Threading.Thread.Sleep(50)
+                                  End While
+                                  Assert.Equal({"Falafel", "Shawarma"}, shown())
+                              End Using
+                          End Sub)
+        Finally
+            db.Scalar("DELETE FROM ScreensTransactions WHERE Invoice_No = 9587 OR Table_No = N'9587'")
+            db.Scalar("DELETE FROM SlaveInv WHERE Inv_No = 9587")
+            db.Scalar("DELETE FROM SlaveTable WHERE Table_No = 9587")
+        End Try
+    End Sub
 End Class

@@ -14,7 +14,7 @@ Public Class frm_OrderSecreen3
     Dim CompIdForOrder, BranchIdForOrder, PointIdForOrder As Integer
     Dim counterTimer1, counterTimer2, counterTimer3, counterTimer4, counterTimer5 As Integer
     Dim arrSetting() As String
-    Private previousOrderItems As New Dictionary(Of Integer, Dictionary(Of String, Integer))()
+    Private previousOrderItems As New Dictionary(Of String, Dictionary(Of String, Integer))()
     Private WithEvents bgWorker As New BackgroundWorker()
     Private keepRunning As Boolean = True
     Private ReadOnly screenLock As New Object()
@@ -399,7 +399,10 @@ Public Class frm_OrderSecreen3
                         Source = A_SharedClass.enSourceOrder.Restaurant.ToString
                     End If
 
-                    Dim existingPanel As Panel = FindPanelByOrderNo(OrderId)
+                    ' An invoice and a table may carry the same number, so the panel is found by
+                    ' number and order type, and the snapshot is kept under source and number.
+                    Dim OrderKey As String = Source & OrderId
+                    Dim existingPanel As Panel = FindPanelByOrderNo(OrderId, If(Source = A_SharedClass.enSourceOrder.Screens.ToString, enOrdersType.Takeway, enOrdersType.DriveThru).ToString)
 
                     If existingPanel IsNot Nothing Then
 
@@ -424,8 +427,8 @@ Public Class frm_OrderSecreen3
 
                                 ' استرجاع العناصر السابقة
                                 Dim previousItems As New Dictionary(Of String, Integer)
-                                If previousOrderItems.ContainsKey(OrderId) Then
-                                    previousItems = previousOrderItems(OrderId)
+                                If previousOrderItems.ContainsKey(OrderKey) Then
+                                    previousItems = previousOrderItems(OrderKey)
                                 Else
                                     ' حالة العنصر لم يُسجل سابقًا، نضع الأعمدة الحالية في العناصر السابقة
                                     For Each dgvRow As DataGridViewRow In dgv.Rows
@@ -511,13 +514,13 @@ Public Class frm_OrderSecreen3
                                 End If
 
                                 ' تحديث العناصر السابقة
-                                If previousOrderItems.ContainsKey(OrderId) Then
+                                If previousOrderItems.ContainsKey(OrderKey) Then
                                     ' The snapshot is replaced on every pass, so highlights
                                     ' reflect only the difference from the previous poll, about
                                     ' five seconds earlier.
-                                    previousOrderItems(OrderId) = currentItemsNew
+                                    previousOrderItems(OrderKey) = currentItemsNew
                                 Else
-                                    previousOrderItems.Add(OrderId, currentItemsNew)
+                                    previousOrderItems.Add(OrderKey, currentItemsNew)
                                 End If
                             End If
                         Next
@@ -543,7 +546,7 @@ Public Class frm_OrderSecreen3
                         Next
                         ' The snapshot is stored even if creating the panel failed, so the next
                         ' poll compares against these items.
-                        previousOrderItems(OrderId) = currentItemsNew
+                        previousOrderItems(OrderKey) = currentItemsNew
                     End If
                 Next
                 ' إذا لزم التنظيف
@@ -572,7 +575,7 @@ Public Class frm_OrderSecreen3
 
 
     ' دالة مساعدة للبحث عن لوحة بناءً على OrderNo
-    Private Function FindPanelByOrderNo(orderNo As Integer) As Panel
+    Private Function FindPanelByOrderNo(orderNo As Integer, orderType As String) As Panel
         For Each ctrl As Control In tableLayout.Controls
             If TypeOf ctrl Is Panel Then
                 Dim pnl As Panel = CType(ctrl, Panel)
@@ -584,8 +587,9 @@ Public Class frm_OrderSecreen3
                                     ' The order-number label must hold digits here, since CInt
                                     ' throws on other text. Only visible panels are searched, so a
                                     ' hidden panel whose label still shows an old number never
-                                    ' matches.
-                                    If CInt(panelCtrl.Text) = orderNo Then
+                                    ' matches. The order-type label (TabIndex 0) beside it must
+                                    ' show the same type.
+                                    If CInt(panelCtrl.Text) = orderNo AndAlso subCtrl.Controls.OfType(Of Label)().Any(Function(l) l.TabIndex = 0 AndAlso l.Text = orderType) Then
                                         Return pnl ' إرجاع اللوحة المطابقة
                                     End If
                                 End If
