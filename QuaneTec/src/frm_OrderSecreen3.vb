@@ -360,16 +360,17 @@ Public Class frm_OrderSecreen3
     Private Sub ReadOrderFromScreensTransaction()
         dtTransactions = ScreenTransactions.Get_AllScreenTransactions()
     End Sub
-    Private Function Get_InfoBasicForOrder(Id As Integer)
+    Private Function Get_InfoBasicForOrder(Id As Integer, Source As String)
         For Each row As DataRow In dtTransactions.Rows
-            ' The first matching row wins, checking invoice number and then table number on each
-            ' row. If nothing matches, the ids from the previous order remain in the fields.
-            If row("Invoice_No") = Id Then
+            ' The first row of the order's own kind wins: its invoice number for a screen order,
+            ' its table number for any other. If nothing matches, the ids from the previous order
+            ' remain in the fields.
+            If Source = A_SharedClass.enSourceOrder.Screens.ToString AndAlso row("Invoice_No") = Id Then
                 CompIdForOrder = row("Comp_Id")
                 BranchIdForOrder = row("Branch_Id")
                 PointIdForOrder = row("Point_Id")
                 Exit For
-            ElseIf row("Table_No") = Id Then
+            ElseIf Source <> A_SharedClass.enSourceOrder.Screens.ToString AndAlso row("Table_No") = Id Then
                 CompIdForOrder = row("Comp_Id")
                 BranchIdForOrder = row("Branch_Id")
                 PointIdForOrder = row("Point_Id")
@@ -531,7 +532,7 @@ Public Class frm_OrderSecreen3
                             ' reads the CompIdForOrder, BranchIdForOrder and PointIdForOrder it
                             ' sets. Errors are swallowed so one order does not stop the rest of
                             ' the loop.
-                            Get_InfoBasicForOrder(OrderId)
+                            Get_InfoBasicForOrder(OrderId, Source)
                             DealingWithOrders(Source)
                         Catch ex As Exception
 
