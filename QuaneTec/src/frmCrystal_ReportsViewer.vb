@@ -102,9 +102,12 @@ Public Class frmCrystal_ReportsViewer
 
             Dim REP As New CrystalDecisions.CrystalReports.Engine.ReportDocument
             REP.FileName = Application.StartupPath & "\Rpt\" & ReportName & ".rpt"
+            ' A table the layout can't take is not printed as an empty report: the failure goes
+            ' to the caller, as in the other print paths.
             Try
                 REP.SetDataSource(value)
             Catch ex As Exception
+                Throw
             End Try
             ' The viewer also receives the printed report, so it shows this report if the form is
             ' displayed.
