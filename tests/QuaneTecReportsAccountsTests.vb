@@ -264,6 +264,24 @@ Public Class QuaneTecReportsAccountsTests
         Assert.Equal({5.0, 10.0}, dt.Rows.Cast(Of DataRow)().Select(Function(r) CDbl(r("TotalSellPrice"))).OrderBy(Function(v) v))
     End Sub
 
+    ' Two like lines of one invoice and of one return are two rows each of the net tax report.
+    <Fact>
+    Public Sub NetTaxReportKeepsTwoLikeLinesOfOneInvoiceAndOneReturn()
+        db.Scalar("INSERT INTO Users (Users_ID, User_Full_Name, CompID, BranchID) VALUES (6972, N'Cashier 6972', 1, 1)")
+        db.Scalar("INSERT INTO MasterInvoice (Invoice_No, point_No, Company_No, Branch_No, Cashier_No, Sell_Date, Sell_Time) VALUES (6971, 1, 1, 1, 6972, '2016-04-04', '2016-04-04 10:00')")
+        db.Scalar("INSERT INTO MasterReturnsProduct (Master_No, point_No, Company_No, Branch_No, Cashier_No, Return_Date, Return_Time) VALUES (6971, 1, 1, 1, 6972, '2016-04-04', '2016-04-04 11:00')")
+        For i = 1 To 2
+            db.Scalar("INSERT INTO SlaveInv (Inv_No, POSNo, CompID, BranchNo, IndexRow, Item_Barcode, Qty, Sell_Price, Tax_Per, Service_Per, Discount_Per) VALUES (6971, 1, 1, 1, " & i & ", N'3001', 1, 5, 0, 0, 0)")
+            db.Scalar("INSERT INTO SlaveReturnsProduct (Slave_No, PosNo, BranchNo, IndexRow, Item_Barcode, Qty, Sell_Price, Tax_Per, Service_Per, Discount_Per) VALUES (6971, 1, 1, " & i & ", N'3001', 1, 5, 0, 0, 0)")
+        Next
+        Try
+            Dim dt = CType(POSDataAccess.SalesReportMaker_CustomerCarsDataAcces.printNetTaxReport("04/04/2016", "04/04/2016"), DataTable)
+            Assert.Equal({-5.0, -5.0, 5.0, 5.0}, dt.Select("User_Full_Name = 'Cashier 6972'").Select(Function(r) CDbl(r("TotalSellPrice"))).OrderBy(Function(v) v))
+        Finally
+            db.Scalar("DELETE FROM SlaveInv WHERE Inv_No = 6971; DELETE FROM SlaveReturnsProduct WHERE Slave_No = 6971; DELETE FROM MasterInvoice WHERE Invoice_No = 6971; DELETE FROM MasterReturnsProduct WHERE Master_No = 6971; DELETE FROM Users WHERE Users_ID = 6972")
+        End Try
+    End Sub
+
     ' A branch's stock that can't be set (its server does not answer) is not taken as set.
     <Fact>
     Public Sub BranchStockUpdateFailureReachesTheCaller()

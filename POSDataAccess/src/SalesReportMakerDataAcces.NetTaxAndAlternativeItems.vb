@@ -29,7 +29,7 @@ Partial Public Class SalesReportMakerDataAcces
                             "                  MasterInvoice ON SlaveInv.Inv_No = MasterInvoice.Invoice_No INNER JOIN  " &
                             "                    Users ON MasterInvoice.Cashier_No = Users.Users_ID INNER JOIN  " &
                             "                    Company_Informations ON Company_Informations.Comp_ID = MasterInvoice.Company_No  " &
-                            " GROUP BY MasterInvoice.Invoice_No,MasterInvoice.Sell_Date, SlaveInv.Sub_Cat_ID, MasterInvoice.Sell_Date, " &
+                            " GROUP BY SlaveInv.IndexRow, MasterInvoice.Invoice_No,MasterInvoice.Sell_Date, SlaveInv.Sub_Cat_ID, MasterInvoice.Sell_Date, " &
                             "SlaveInv.Inv_No, SlaveInv.Ptoducts_Desc, SlaveInv.Qty, SlaveInv.Service_Per,  " &
                             "                    SlaveInv.Tax_Per, SlaveInv.Sell_Price, SlaveInv.Discount_Per, " &
                             "Users.User_Full_Name, Company_Informations.Comp_ID, MasterInvoice.Company_No,  " &
@@ -51,7 +51,7 @@ Partial Public Class SalesReportMakerDataAcces
                             " FROM SlaveReturnsProduct INNER JOIN MasterReturnsProduct  ON SlaveReturnsProduct.Slave_No =" &
                             " MasterReturnsProduct.Master_No INNER JOIN Users ON MasterReturnsProduct.Cashier_No = Users.Users_ID " &
                             "INNER JOIN Company_Informations ON Company_Informations.Comp_ID = MasterReturnsProduct.Company_No " &
-                            "GROUP BY MasterReturnsProduct.Master_No, MasterReturnsProduct.Return_Date, SlaveReturnsProduct.Sub_Cat_ID" &
+                            "GROUP BY SlaveReturnsProduct.IndexRow, MasterReturnsProduct.Master_No, MasterReturnsProduct.Return_Date, SlaveReturnsProduct.Sub_Cat_ID" &
                             ", MasterReturnsProduct.Return_Date, SlaveReturnsProduct.Slave_No , SlaveReturnsProduct.Ptoducts_Desc, " &
                             "SlaveReturnsProduct.Qty, SlaveReturnsProduct.Service_Per, SlaveReturnsProduct.Tax_Per, SlaveReturnsProduct." &
                             "Sell_Price, SlaveReturnsProduct.Discount_Per, Users.User_Full_Name, Company_Informations.Comp_ID, " &
@@ -73,7 +73,7 @@ Partial Public Class SalesReportMakerDataAcces
                             "Comp_ID = MasterPurchase.Company_No" &
                             " WHERE (MasterPurchase.Purchase_Status_No = 1) AND (MasterPurchase.Sell_Date >= @StartDate)" &
                             " AND (MasterPurchase.Sell_Date <= @EndDate)" &
-                            " GROUP BY MasterPurchase.Purchase_No, MasterPurchase.Sell_Date, SlavePurchase.Sub_Cat_ID, MasterPurchase.Sell_Date," &
+                            " GROUP BY SlavePurchase.IndexRow, MasterPurchase.Purchase_No, MasterPurchase.Sell_Date, SlavePurchase.Sub_Cat_ID, MasterPurchase.Sell_Date," &
                             " SlavePurchase.Purchase_No, SlavePurchase.Products_Desc, SlavePurchase.Qty, SlavePurchase.Service_Per," &
                             " SlavePurchase.Tax_Per, SlavePurchase.Sell_Price, SlavePurchase.Discount_Per, Users.User_Full_Name, " &
                             "Company_Informations.Comp_ID, MasterPurchase.Company_No, Company_Informations.Comp_AName," &
@@ -92,7 +92,7 @@ Partial Public Class SalesReportMakerDataAcces
                             "Users.Users_ID INNER JOIN Company_Informations ON Company_Informations.Comp_ID = MasterPurchase.Company_No" &
                             " WHERE (MasterPurchase.Purchase_Status_No = 5) AND (MasterPurchase.Sell_Date >= @StartDate)" &
                             " AND (MasterPurchase.Sell_Date <= @EndDate)" &
-                            " GROUP BY MasterPurchase.Purchase_No, MasterPurchase.Sell_Date, SlavePurchase.Sub_Cat_ID," &
+                            " GROUP BY SlavePurchase.IndexRow, MasterPurchase.Purchase_No, MasterPurchase.Sell_Date, SlavePurchase.Sub_Cat_ID," &
                             " MasterPurchase.Sell_Date, SlavePurchase.Purchase_No, SlavePurchase.Products_Desc, SlavePurchase.Qty," &
                             " SlavePurchase.Service_Per, SlavePurchase.Tax_Per, SlavePurchase.Sell_Price, SlavePurchase.Discount_Per," &
                             " Users.User_Full_Name, Company_Informations.Comp_ID, MasterPurchase.Company_No, Company_Informations.Comp_AName," &
@@ -210,7 +210,7 @@ Partial Public Class SalesReportMakerDataAcces
                   "  CASE tax_per WHEN 0.16 THEN ((sell_price * (1 - SlaveInv.Discount_Per)) * SlaveInv.Qty * 0.16) ELSE 0 END AS ' Tax 16', SlaveInv.Inv_No " &
                   " FROM SlaveInv " & vbCrLf &
                   "INNER JOIN  MasterInvoice ON SlaveInv.Inv_No = MasterInvoice.Invoice_No and MasterInvoice.Company_No =SlaveInv.CompID  and MasterInvoice.Branch_No = SlaveInv.BranchNo  " &
-                  "GROUP BY MasterInvoice.Invoice_No, SlaveInv.Sub_Cat_ID, MasterInvoice.Sell_Date, SlaveInv.Inv_No, SlaveInv.Ptoducts_Desc, SlaveInv.Qty, SlaveInv.Service_Per,  " &
+                  "GROUP BY SlaveInv.IndexRow, MasterInvoice.Invoice_No, SlaveInv.Sub_Cat_ID, MasterInvoice.Sell_Date, SlaveInv.Inv_No, SlaveInv.Ptoducts_Desc, SlaveInv.Qty, SlaveInv.Service_Per,  " &
                   " SlaveInv.Tax_Per, SlaveInv.Sell_Price, SlaveInv.Discount_Per ,SlaveInv.Item_Barcode HAVING      (MasterInvoice.Sell_Date >= @StartDate) AND (MasterInvoice.Sell_Date <= @EndDate) and MasterInvoice.Company_No = @CompID " &
                   " and MasterInvoice.Branch_No = @BranchID  ORDER BY MasterInvoice.Invoice_No"
         ' Both parameters are used in the main query and again in the returns subquery.

@@ -138,7 +138,7 @@ Partial Public Class SalesReportMakerDataAcces
              & "WHERE (MasterPurchase.Purchase_Status_No = 1) " _
              & "AND (MasterPurchase.Sell_Date >= @StartDate) AND " _
              & "(MasterPurchase.Sell_Date <= @EndDate) " _
-             & "GROUP BY MasterPurchase.Purchase_No, MasterPurchase.Sell_Date, SlavePurchase.Sub_Cat_ID, " _
+             & "GROUP BY SlavePurchase.IndexRow, MasterPurchase.Purchase_No, MasterPurchase.Sell_Date, SlavePurchase.Sub_Cat_ID, " _
              & "MasterPurchase.Sell_Date, SlavePurchase.Purchase_No, SlavePurchase.Products_Desc, SlavePurchase.Qty, SlavePurchase.Service_Per, " _
              & "SlavePurchase.Tax_Per, SlavePurchase.Sell_Price, SlavePurchase.Discount_Per, Users.User_Full_Name, Company_Informations.Comp_ID, " _
               & "MasterPurchase.Company_No, Company_Informations.Comp_AName, Company_Informations.Comp_ShortName, Company_Informations.Comp_Address, Company_Informations.Comp_Phone, Company_Informations.Tax_Number, " _
@@ -160,7 +160,7 @@ Partial Public Class SalesReportMakerDataAcces
              & "WHERE (MasterPurchase.Purchase_Status_No = 5) " _
              & "AND (MasterPurchase.Sell_Date >= @StartDate) AND " _
              & "(MasterPurchase.Sell_Date <= @EndDate) " _
-             & "GROUP BY MasterPurchase.Purchase_No, MasterPurchase.Sell_Date, SlavePurchase.Sub_Cat_ID, " _
+             & "GROUP BY SlavePurchase.IndexRow, MasterPurchase.Purchase_No, MasterPurchase.Sell_Date, SlavePurchase.Sub_Cat_ID, " _
              & "MasterPurchase.Sell_Date, SlavePurchase.Purchase_No, SlavePurchase.Products_Desc, SlavePurchase.Qty, SlavePurchase.Service_Per, " _
              & "SlavePurchase.Tax_Per, SlavePurchase.Sell_Price, SlavePurchase.Discount_Per, Users.User_Full_Name, Company_Informations.Comp_ID, " _
              & "MasterPurchase.Company_No, Company_Informations.Comp_AName, Company_Informations.Comp_ShortName, Company_Informations.Comp_Address, Company_Informations.Comp_Phone, Company_Informations.Tax_Number, " _
@@ -224,7 +224,7 @@ Partial Public Class SalesReportMakerDataAcces
              & "Company_Informations ON Company_Informations.Comp_ID = MasterPurchase.Company_No " _
              & "    WHERE (MasterPurchase.Purchase_Status_No =1) AND (MasterPurchase.Sell_Date >= @StartDate) AND " _
              & "(MasterPurchase.Sell_Date <= @EndDate)   " _
-             & " GROUP BY MasterPurchase.Purchase_No, MasterPurchase.Sell_Date, SlavePurchase.Sub_Cat_ID, " _
+             & " GROUP BY SlavePurchase.IndexRow, MasterPurchase.Purchase_No, MasterPurchase.Sell_Date, SlavePurchase.Sub_Cat_ID, " _
              & "MasterPurchase.Sell_Date, SlavePurchase.Purchase_No, SlavePurchase.Products_Desc, SlavePurchase.Qty, " _
              & "   SlavePurchase.Service_Per, SlavePurchase.Tax_Per, SlavePurchase.ITEM_COST, SlavePurchase.Discount_Per, Users.User_Full_Name, Company_Informations.Comp_ID, " _
             & "MasterPurchase.Company_No,     Company_Informations.Comp_AName, Company_Informations.Comp_ShortName, Company_Informations.Comp_Address, Company_Informations.Comp_Phone, Company_Informations.Tax_Number, " _
@@ -247,7 +247,7 @@ Partial Public Class SalesReportMakerDataAcces
              & "Company_Informations ON     Company_Informations.Comp_ID = MasterPurchase.Company_No " _
              & "WHERE (MasterPurchase.Purchase_Status_No =1) AND (MasterPurchase.Sell_Date >= @StartDate) AND " _
              & "(MasterPurchase.Sell_Date <= @EndDate)     " _
-             & "GROUP BY MasterPurchase.Purchase_No, MasterPurchase.Sell_Date, SlavePurchase.Sub_Cat_ID, " _
+             & "GROUP BY SlavePurchase.IndexRow, MasterPurchase.Purchase_No, MasterPurchase.Sell_Date, SlavePurchase.Sub_Cat_ID, " _
              & "MasterPurchase.Sell_Date, SlavePurchase.Purchase_No, SlavePurchase.Products_Desc, SlavePurchase.Qty,     " _
              & "SlavePurchase.Service_Per, SlavePurchase.Tax_Per, SlavePurchase.ITEM_COST, SlavePurchase.Discount_Per, Users.User_Full_Name, Company_Informations.Comp_ID, " _
               & "MasterPurchase.Company_No,    Company_Informations.Comp_AName, Company_Informations.Comp_ShortName, Company_Informations.Comp_Address, Company_Informations.Comp_Phone, Company_Informations.Tax_Number, " _
