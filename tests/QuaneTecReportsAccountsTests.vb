@@ -282,6 +282,22 @@ Public Class QuaneTecReportsAccountsTests
         End Try
     End Sub
 
+    ' A statement's opening balance counts the customer's earlier credit invoice (8), not his
+    ' earlier cash one (10).
+    <Fact>
+    Public Sub StatementOpeningBalanceCountsOnlyEarlierCreditInvoices()
+        db.Scalar("INSERT INTO Customers (Cust_ID, Cust_Name, CompID, BranchID) VALUES (6975, N'Statement 6975', 1, 1)")
+        For Each r In {({6975, 1, 10, 4}), ({6976, 7, 8, 4}), ({6977, 7, 3, 5})}
+            db.Scalar($"INSERT INTO MasterInvoice (Invoice_No, point_No, Company_No, Branch_No, Customer_No, payment_type_No, Paid_Value, PointValue, Sell_Date, Sell_Time) VALUES ({r(0)}, 1, 1, 1, 6975, {r(1)}, {r(2)}, 0, '2016-05-0{r(3)}', '2016-05-0{r(3)} 10:00')")
+        Next
+        Try
+            Dim dt = POSDataAccess.ReceiptVoucherData.SP_StatmentOfAccount(#5/5/2016#, #5/5/2016#, 6975)
+            Assert.Equal(-8.0, CDbl(dt.Rows(0)("BYBalance")), 3)
+        Finally
+            db.Scalar("DELETE FROM MasterInvoice WHERE Invoice_No IN (6975, 6976, 6977); DELETE FROM Customers WHERE Cust_ID = 6975")
+        End Try
+    End Sub
+
     ' A branch's stock that can't be set (its server does not answer) is not taken as set.
     <Fact>
     Public Sub BranchStockUpdateFailureReachesTheCaller()

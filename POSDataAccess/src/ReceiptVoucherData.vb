@@ -1657,15 +1657,16 @@ WHERE     (MasterInvoice.payment_type_No = 7) AND (Customers.Cust_ID = @UserID) 
             Dim SQLAdap As New SqlDataAdapter
             SQLCmd.Connection = SQLCon
             ' Three blocks are stacked with UNION ALL, so the column names come from the first
-            ' block. Description 1 marks invoices, whose value (Paid_Value minus PointValue) is
-            ' negated. Description 2 marks returns and Description 3 marks receipts, and both stay
-            ' positive. Summing Paid_Value over a customer's rows therefore gives movement in the
+            ' block. Description 1 marks credit invoices (type 7), whose value (Paid_Value minus
+            ' PointValue) is negated; BYBalance counts the credit invoices before FromDate alike.
+            ' Description 2 marks returns and Description 3 marks receipts, and both stay positive.
+            ' Summing Paid_Value over a customer's rows therefore gives movement in the
             ' receipt-minus-debt direction.
             SQLCmd.CommandText = "SELECT     MasterInvoice_1.Invoice_No, MasterInvoice_1.Sell_Date, 1 AS Description, MasterInvoice_1.Customer_No, 
  (MasterInvoice_1.Paid_Value - MasterInvoice_1.PointValue )* - 1 AS Paid_Value, 
- (SELECT     ISNULL(SUM(Paid_Value), 0) * - 1 AS Expr1 
+ (SELECT     ISNULL(SUM(Paid_Value - PointValue), 0) * - 1 AS Expr1 
   FROM         MasterInvoice AS MasterInvoice_4 
- WHERE     (Sell_Date < @FromDate) AND (Customer_No = @Customer_No)) + 
+ WHERE     (Sell_Date < @FromDate) AND (Customer_No = @Customer_No) AND (payment_type_No = 7)) + 
  (SELECT     ISNULL(SUM((SlaveReturnsProduct_4.Qty * (1 + SlaveReturnsProduct_4.Tax_Per)) * (1 + SlaveReturnsProduct_4.Service_Per) 
    * SlaveReturnsProduct_4.Sell_Price), 0) AS Expr1  
   FROM         MasterReturnsProduct AS MasterReturnsProduct_4 INNER JOIN 
@@ -1685,9 +1686,9 @@ WHERE     (MasterInvoice_1.Sell_Date BETWEEN @FromDate AND @ToDate) AND (MasterI
 UNION ALL  
 SELECT     MasterReturnsProduct_1.Master_No, MasterReturnsProduct_1.Return_Date, 2 AS Description, MasterReturnsProduct_1.CustomerNo, 
   SUM((SlaveReturnsProduct_1.Qty * (1 + SlaveReturnsProduct_1.Tax_Per)) * (1 + SlaveReturnsProduct_1.Service_Per) * SlaveReturnsProduct_1.Sell_Price) AS Expr1, 
- (SELECT     ISNULL(SUM(Paid_Value), 0) * - 1 AS Expr1  
+ (SELECT     ISNULL(SUM(Paid_Value - PointValue), 0) * - 1 AS Expr1  
   FROM         MasterInvoice AS MasterInvoice_3  
- WHERE     (Sell_Date < @FromDate) AND (Customer_No = @Customer_No)) + 
+ WHERE     (Sell_Date < @FromDate) AND (Customer_No = @Customer_No) AND (payment_type_No = 7)) + 
  (SELECT     ISNULL(SUM((SlaveReturnsProduct_3.Qty * (1 + SlaveReturnsProduct_3.Tax_Per)) * (1 + SlaveReturnsProduct_3.Service_Per) 
    * SlaveReturnsProduct_3.Sell_Price), 0) AS Expr1    
  FROM         MasterReturnsProduct AS MasterReturnsProduct_3 INNER JOIN 
@@ -1711,9 +1712,9 @@ GROUP BY MasterReturnsProduct_1.Master_No, MasterReturnsProduct_1.Return_Date, M
  UNION ALL 
  SELECT     Receipt_Vouchers_1.Receipt_Voucher_ID, Receipt_Vouchers_1.Receipt_Voucher_Date, 3 AS Description, Receipt_Vouchers_1.Receipt_From, 
  Receipt_Vouchers_1.Receipt_Voucher_Val, 
- (SELECT     ISNULL(SUM(Paid_Value), 0) * - 1 AS Expr1  
+ (SELECT     ISNULL(SUM(Paid_Value - PointValue), 0) * - 1 AS Expr1  
   FROM         MasterInvoice AS MasterInvoice_2   
- WHERE     (Sell_Date < @FromDate) AND (Customer_No = @Customer_No)) +  
+ WHERE     (Sell_Date < @FromDate) AND (Customer_No = @Customer_No) AND (payment_type_No = 7)) +  
  (SELECT     ISNULL(SUM((SlaveReturnsProduct_2.Qty * (1 + SlaveReturnsProduct_2.Tax_Per)) * (1 + SlaveReturnsProduct_2.Service_Per)  
  * SlaveReturnsProduct_2.Sell_Price), 0) AS Expr1  
  FROM         MasterReturnsProduct AS MasterReturnsProduct_2 INNER JOIN 
