@@ -298,6 +298,30 @@ Public Class QuaneTecReportsAccountsTests
         End Try
     End Sub
 
+    ' When the sales report's totals can't be read (here, no connection), the screen says so.
+    <Fact>
+    Public Sub SalesReportTotalsFailureIsShown()
+        Dim shown = 0
+        Screens.OnSta(Sub()
+                          Using frm As New frm_salesreportmaker
+                              frm.Show()
+                              Dim answer As New Windows.Forms.Timer With {.Interval = 200, .Enabled = True}
+                              AddHandler answer.Tick, Sub() Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList().ForEach(Sub(f)
+                                                                                                                                                            shown += 1
+                                                                                                                                                            f.Close()
+                                                                                                                                                        End Sub)
+                              Directory.SetCurrentDirectory(Directory.CreateDirectory(Path.Combine(db.Folder, "NoCS")).FullName)
+                              Try
+                                  Screens.CallPrivate(frm, "FillExpenses")
+                              Finally
+                                  Directory.SetCurrentDirectory(db.Folder)
+                                  answer.Dispose()
+                              End Try
+                          End Using
+                      End Sub)
+        Assert.Equal(1, shown)
+    End Sub
+
     ' A branch's stock that can't be set (its server does not answer) is not taken as set.
     <Fact>
     Public Sub BranchStockUpdateFailureReachesTheCaller()

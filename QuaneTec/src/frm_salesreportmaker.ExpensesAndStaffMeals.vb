@@ -35,8 +35,8 @@ Partial Public Class frm_salesreportmaker
                 DeliveryValue = 0
             End If
             Dim dt As New DataTable
-            ' CInt throws when a combo has no selection. The empty Catch then skips every later
-            ' step, and labels already filled keep their values.
+            ' A step that fails skips every later one, and the Catch shows why, so the labels are
+            ' not taken for the period's figures. (A combo with no selection gives CInt 0.)
             dt = Expense.GetAll_PointSalesByDate(dtpStartDate.Value.Date, dtpEndDate.Value.Date, CInt(cmdPoints.SelectedValue), CInt(cmdCashier.SelectedValue))
             If dt.Rows.Count > 0 Then
                 lblExpenses.Text = Val(dt.Rows(0).Item("Exp_Value").ToString).ToString(FormatDecimals)
@@ -168,6 +168,7 @@ Partial Public Class frm_salesreportmaker
                 lblGiftCard.Text = Val(dt_GiftCard.Rows(0).Item("TotalGift_Value").ToString).ToString(FormatDecimals)
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
 
