@@ -264,7 +264,7 @@ Public Class QuaneTecReportsAccountsTests
         Assert.Equal({5.0, 10.0}, dt.Rows.Cast(Of DataRow)().Select(Function(r) CDbl(r("TotalSellPrice"))).OrderBy(Function(v) v))
     End Sub
 
-    ' Two like lines of one invoice and of one return are two rows each of the net tax report.
+    ' Two like lines of one invoice and of one return are two rows each of both net tax reports.
     <Fact>
     Public Sub NetTaxReportKeepsTwoLikeLinesOfOneInvoiceAndOneReturn()
         db.Scalar("INSERT INTO Users (Users_ID, User_Full_Name, CompID, BranchID) VALUES (6972, N'Cashier 6972', 1, 1)")
@@ -275,8 +275,10 @@ Public Class QuaneTecReportsAccountsTests
             db.Scalar("INSERT INTO SlaveReturnsProduct (Slave_No, PosNo, BranchNo, IndexRow, Item_Barcode, Qty, Sell_Price, Tax_Per, Service_Per, Discount_Per) VALUES (6971, 1, 1, " & i & ", N'3001', 1, 5, 0, 0, 0)")
         Next
         Try
-            Dim dt = CType(POSDataAccess.SalesReportMaker_CustomerCarsDataAcces.printNetTaxReport("04/04/2016", "04/04/2016"), DataTable)
-            Assert.Equal({-5.0, -5.0, 5.0, 5.0}, dt.Select("User_Full_Name = 'Cashier 6972'").Select(Function(r) CDbl(r("TotalSellPrice"))).OrderBy(Function(v) v))
+            For Each report In {POSDataAccess.SalesReportMaker_CustomerCarsDataAcces.printNetTaxReport("04/04/2016", "04/04/2016"), POSDataAccess.SalesReportMakerDataAcces.printNetTaxReport("04/04/2016", "04/04/2016")}
+                Dim dt = CType(report, DataTable)
+                Assert.Equal({-5.0, -5.0, 5.0, 5.0}, dt.Select("User_Full_Name = 'Cashier 6972'").Select(Function(r) CDbl(r("TotalSellPrice"))).OrderBy(Function(v) v))
+            Next
         Finally
             db.Scalar("DELETE FROM SlaveInv WHERE Inv_No = 6971; DELETE FROM SlaveReturnsProduct WHERE Slave_No = 6971; DELETE FROM MasterInvoice WHERE Invoice_No = 6971; DELETE FROM MasterReturnsProduct WHERE Master_No = 6971; DELETE FROM Users WHERE Users_ID = 6972")
         End Try

@@ -3,7 +3,7 @@ Imports POSBuissnes
 
 Partial Public Class SalesReportMaker_CustomerCarsDataAcces
     ''' <summary>
-    ''' Returns one row per grouped invoice line whose Sell_Date falls between the bounds, ordered
+    ''' Returns one row per invoice line whose Sell_Date falls between the bounds, ordered
     ''' by invoice number. The date test sits in HAVING, which works because Sell_Date is in the
     ''' GROUP BY.
     ''' </summary>
@@ -56,7 +56,7 @@ Partial Public Class SalesReportMaker_CustomerCarsDataAcces
    & "  CASE tax_per WHEN 0.16 THEN ((sell_price * (1 - SlaveInv.Discount_Per)) * SlaveInv.Qty * 0.16) ELSE 0 END AS ' Tax 16', SlaveInv.Inv_No " _
    & " FROM         SlaveInv INNER JOIN  " _
    & "  MasterInvoice ON SlaveInv.Inv_No = MasterInvoice.Invoice_No " _
-   & " GROUP BY MasterInvoice.Invoice_No, SlaveInv.Sub_Cat_ID, MasterInvoice.Sell_Date, SlaveInv.Inv_No, SlaveInv.Ptoducts_Desc, SlaveInv.Qty, SlaveInv.Service_Per, " _
+   & " GROUP BY SlaveInv.IndexRow, MasterInvoice.Invoice_No, SlaveInv.Sub_Cat_ID, MasterInvoice.Sell_Date, SlaveInv.Inv_No, SlaveInv.Ptoducts_Desc, SlaveInv.Qty, SlaveInv.Service_Per, " _
    & " SlaveInv.Tax_Per, SlaveInv.Sell_Price, SlaveInv.Discount_Per ,SlaveInv.Item_Barcode HAVING      (MasterInvoice.Sell_Date >= @StartDate) AND (MasterInvoice.Sell_Date <= @EndDate) " _
    & " ORDER BY MasterInvoice.Invoice_No"
         ' A time of ":" means no time was given, so the range starts at midnight of StartDate.
